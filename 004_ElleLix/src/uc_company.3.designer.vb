@@ -1,0 +1,4 @@
+Partial Class uc_company
+    Inherits System.Windows.Forms.UserControl
+
+End Class

@@ -1,0 +1,368 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Frm_web_soryo
+    Inherits System.Windows.Forms.Form
+
+    'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows フォーム デザイナーで必要です。
+    Private components As System.ComponentModel.IContainer
+
+    'メモ: 以下のプロシージャは Windows フォーム デザイナーで必要です。
+    'Windows フォーム デザイナーを使用して変更できます。  
+    'コード エディターを使って変更しないでください。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim ButtonCellType1 As FarPoint.Win.Spread.CellType.ButtonCellType = New FarPoint.Win.Spread.CellType.ButtonCellType()
+        Dim CheckBoxCellType1 As FarPoint.Win.Spread.CellType.CheckBoxCellType = New FarPoint.Win.Spread.CellType.CheckBoxCellType()
+        Dim TextCellType1 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType2 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType3 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim ResizePolicy_Portal1 As ElleLix.SpreadResizePolicy_Portal = New ElleLix.SpreadResizePolicy_Portal()
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.fp_list = New FarPoint.Win.Spread.FpSpread()
+        Me.fps_list = New FarPoint.Win.Spread.SheetView()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.cb_close = New System.Windows.Forms.Button()
+        Me.cb_delete = New System.Windows.Forms.Button()
+        Me.cb_update = New System.Windows.Forms.Button()
+        Me.cb_new = New System.Windows.Forms.Button()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.cb_on = New System.Windows.Forms.Button()
+        Me.cb_off = New System.Windows.Forms.Button()
+        Me.GcResize1 = New GrapeCity.Win.Components.GcResize(Me.components)
+        Me.TableLayoutPanel1.SuspendLayout()
+        CType(Me.fp_list, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.fps_list, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel2.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        Me.Panel3.SuspendLayout()
+        CType(Me.GcResize1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.ColumnCount = 1
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.fp_list, 0, 2)
+        Me.TableLayoutPanel1.Controls.Add(Me.Panel2, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.Panel1, 0, 1)
+        Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(0, 0)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.TableLayoutPanel1.RowCount = 3
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 59.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 38.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(1008, 729)
+        Me.TableLayoutPanel1.TabIndex = 0
+        '
+        'fp_list
+        '
+        Me.fp_list.AccessibleDescription = "fp_list, Sheet1, Row 0, Column 0, "
+        Me.fp_list.BackColor = System.Drawing.SystemColors.Control
+        Me.fp_list.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.fp_list.EditModePermanent = True
+        Me.fp_list.EditModeReplace = True
+        Me.fp_list.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fp_list.HorizontalScrollBarPolicy = FarPoint.Win.Spread.ScrollBarPolicy.AsNeeded
+        Me.fp_list.Location = New System.Drawing.Point(0, 97)
+        Me.fp_list.Margin = New System.Windows.Forms.Padding(0)
+        Me.fp_list.Name = "fp_list"
+        Me.fp_list.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.fp_list.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.fps_list})
+        Me.fp_list.Size = New System.Drawing.Size(1008, 632)
+        Me.fp_list.TabIndex = 7
+        Me.fp_list.VerticalScrollBarPolicy = FarPoint.Win.Spread.ScrollBarPolicy.AsNeeded
+        Me.fp_list.VisualStyles = FarPoint.Win.VisualStyles.Off
+        '
+        'fps_list
+        '
+        Me.fps_list.Reset()
+        Me.fps_list.SheetName = "Sheet1"
+        Me.fps_list.ReferenceStyle = FarPoint.Win.Spread.Model.ReferenceStyle.R1C1
+        '行数の設定
+        Me.fps_list.ColumnCount = 6
+        Me.fps_list.RowCount = 1
+        Me.fps_list.RowHeader.ColumnCount = 0
+        Me.fps_list.ActiveSkin = FarPoint.Win.Spread.DefaultSkins.Professional1
+        Me.fps_list.AlternatingRows.Get(0).BackColor = System.Drawing.Color.Lavender
+        Me.fps_list.AlternatingRows.Get(1).BackColor = System.Drawing.Color.WhiteSmoke
+        Me.fps_list.Cells.Get(0, 2).Locked = False
+        Me.fps_list.ColumnFooter.Columns.Default.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.ColumnFooter.DefaultStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.fps_list.ColumnFooter.DefaultStyle.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.ColumnFooter.DefaultStyle.ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnFooter.DefaultStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.ColumnFooter.DefaultStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.ColumnFooter.DefaultStyle.Parent = "HeaderDefault"
+        Me.fps_list.ColumnFooter.DefaultStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.ColumnFooter.DefaultStyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.ColumnFooter.Rows.Default.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.ColumnFooterSheetCornerStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.fps_list.ColumnFooterSheetCornerStyle.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.ColumnFooterSheetCornerStyle.ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnFooterSheetCornerStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.ColumnFooterSheetCornerStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.ColumnFooterSheetCornerStyle.Parent = "HeaderDefault"
+        Me.fps_list.ColumnFooterSheetCornerStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.ColumnFooterSheetCornerStyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.ColumnHeader.Cells.Get(0, 0).Value = "　"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 1).Value = "公開"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 2).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.ColumnHeader.Cells.Get(0, 2).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 2).Value = "送料名"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 3).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.ColumnHeader.Cells.Get(0, 3).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 3).Value = "ID"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 4).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.ColumnHeader.Cells.Get(0, 4).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 4).Value = "WEB_KEY"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 5).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.ColumnHeader.Cells.Get(0, 5).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 5).Value = "更新FLG"
+        Me.fps_list.ColumnHeader.Columns.Default.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.ColumnHeader.DefaultStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.fps_list.ColumnHeader.DefaultStyle.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.ColumnHeader.DefaultStyle.ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.DefaultStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.ColumnHeader.DefaultStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.ColumnHeader.DefaultStyle.Parent = "HeaderDefault"
+        Me.fps_list.ColumnHeader.DefaultStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.ColumnHeader.DefaultStyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.ColumnHeader.Rows.Default.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.ColumnHeader.Rows.Get(0).Height = 30.0!
+        ButtonCellType1.ButtonColor2 = System.Drawing.SystemColors.ButtonFace
+        ButtonCellType1.ShadowSize = 3
+        ButtonCellType1.Text = "修正"
+        Me.fps_list.Columns.Get(0).CellType = ButtonCellType1
+        Me.fps_list.Columns.Get(0).Label = "　"
+        Me.fps_list.Columns.Get(1).AllowAutoSort = True
+        Me.fps_list.Columns.Get(1).CellType = CheckBoxCellType1
+        Me.fps_list.Columns.Get(1).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
+        Me.fps_list.Columns.Get(1).Label = "公開"
+        Me.fps_list.Columns.Get(2).AllowAutoSort = True
+        TextCellType1.AllowEditorVerticalAlign = True
+        TextCellType1.CharacterSet = FarPoint.Win.Spread.CellType.CharacterSet.[Single]
+        Me.fps_list.Columns.Get(2).CellType = TextCellType1
+        Me.fps_list.Columns.Get(2).Label = "送料名"
+        Me.fps_list.Columns.Get(2).Locked = True
+        Me.fps_list.Columns.Get(2).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        Me.fps_list.Columns.Get(2).Width = 255.0!
+        TextCellType2.AllowEditorVerticalAlign = True
+        Me.fps_list.Columns.Get(3).CellType = TextCellType2
+        Me.fps_list.Columns.Get(3).Label = "ID"
+        Me.fps_list.Columns.Get(3).Width = 82.0!
+        TextCellType3.AllowEditorVerticalAlign = True
+        Me.fps_list.Columns.Get(4).CellType = TextCellType3
+        Me.fps_list.Columns.Get(4).Label = "WEB_KEY"
+        Me.fps_list.Columns.Get(4).Width = 83.0!
+        Me.fps_list.Columns.Get(5).Label = "更新FLG"
+        Me.fps_list.Columns.Get(5).Width = 72.0!
+        Me.fps_list.DefaultStyle.BackColor = System.Drawing.Color.White
+        Me.fps_list.DefaultStyle.ForeColor = System.Drawing.Color.Black
+        Me.fps_list.DefaultStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.DefaultStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.DefaultStyle.Parent = "DataAreaDefault"
+        Me.fps_list.DefaultStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        Me.fps_list.FilterBar.DefaultStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.fps_list.FilterBar.DefaultStyle.ForeColor = System.Drawing.Color.White
+        Me.fps_list.FilterBar.DefaultStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.FilterBar.DefaultStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.FilterBar.DefaultStyle.Parent = "FilterBarDefault"
+        Me.fps_list.FilterBar.DefaultStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.FilterBar.DefaultStyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.FilterBarHeaderStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.fps_list.FilterBarHeaderStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.FilterBarHeaderStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.FilterBarHeaderStyle.Parent = "RowHeaderDefault"
+        Me.fps_list.FilterBarHeaderStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.FilterBarHeaderStyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.LockForeColor = System.Drawing.Color.Black
+        Me.fps_list.OperationMode = FarPoint.Win.Spread.OperationMode.RowMode
+        Me.fps_list.RowHeader.Columns.Default.Resizable = False
+        Me.fps_list.RowHeader.Columns.Default.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.RowHeader.DefaultStyle.BackColor = System.Drawing.Color.MidnightBlue
+        Me.fps_list.RowHeader.DefaultStyle.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.RowHeader.DefaultStyle.ForeColor = System.Drawing.Color.White
+        Me.fps_list.RowHeader.DefaultStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.RowHeader.DefaultStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.RowHeader.DefaultStyle.Parent = "RowHeaderDefault"
+        Me.fps_list.RowHeader.DefaultStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.RowHeader.DefaultStyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.RowHeader.Rows.Default.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.Rows.Default.Height = 26.0!
+        Me.fps_list.SheetCornerStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.fps_list.SheetCornerStyle.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.SheetCornerStyle.ForeColor = System.Drawing.Color.White
+        Me.fps_list.SheetCornerStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.SheetCornerStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.SheetCornerStyle.Parent = "CornerDefault"
+        Me.fps_list.SheetCornerStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.SheetCornerStyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.ReferenceStyle = FarPoint.Win.Spread.Model.ReferenceStyle.A1
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.cb_close)
+        Me.Panel2.Controls.Add(Me.cb_delete)
+        Me.Panel2.Controls.Add(Me.cb_update)
+        Me.Panel2.Controls.Add(Me.cb_new)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel2.Location = New System.Drawing.Point(0, 0)
+        Me.Panel2.Margin = New System.Windows.Forms.Padding(0)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(1008, 59)
+        Me.Panel2.TabIndex = 5
+        '
+        'cb_close
+        '
+        Me.cb_close.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_close.Dock = System.Windows.Forms.DockStyle.Left
+        Me.cb_close.Font = New System.Drawing.Font("ＭＳ ゴシック", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_close.Location = New System.Drawing.Point(416, 0)
+        Me.cb_close.Margin = New System.Windows.Forms.Padding(5)
+        Me.cb_close.Name = "cb_close"
+        Me.cb_close.Size = New System.Drawing.Size(125, 59)
+        Me.cb_close.TabIndex = 8
+        Me.cb_close.TabStop = False
+        Me.cb_close.Text = "戻る"
+        Me.cb_close.UseVisualStyleBackColor = True
+        '
+        'cb_delete
+        '
+        Me.cb_delete.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_delete.Dock = System.Windows.Forms.DockStyle.Left
+        Me.cb_delete.Font = New System.Drawing.Font("ＭＳ ゴシック", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_delete.Location = New System.Drawing.Point(250, 0)
+        Me.cb_delete.Margin = New System.Windows.Forms.Padding(5)
+        Me.cb_delete.Name = "cb_delete"
+        Me.cb_delete.Size = New System.Drawing.Size(166, 59)
+        Me.cb_delete.TabIndex = 7
+        Me.cb_delete.TabStop = False
+        Me.cb_delete.Text = "webデータ削除"
+        Me.cb_delete.UseVisualStyleBackColor = True
+        '
+        'cb_update
+        '
+        Me.cb_update.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_update.Dock = System.Windows.Forms.DockStyle.Left
+        Me.cb_update.Font = New System.Drawing.Font("ＭＳ ゴシック", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_update.Location = New System.Drawing.Point(125, 0)
+        Me.cb_update.Margin = New System.Windows.Forms.Padding(5)
+        Me.cb_update.Name = "cb_update"
+        Me.cb_update.Size = New System.Drawing.Size(125, 59)
+        Me.cb_update.TabIndex = 4
+        Me.cb_update.TabStop = False
+        Me.cb_update.Text = "保存"
+        Me.cb_update.UseVisualStyleBackColor = True
+        '
+        'cb_new
+        '
+        Me.cb_new.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_new.Dock = System.Windows.Forms.DockStyle.Left
+        Me.cb_new.Font = New System.Drawing.Font("ＭＳ ゴシック", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_new.Location = New System.Drawing.Point(0, 0)
+        Me.cb_new.Margin = New System.Windows.Forms.Padding(5)
+        Me.cb_new.Name = "cb_new"
+        Me.cb_new.Size = New System.Drawing.Size(125, 59)
+        Me.cb_new.TabIndex = 6
+        Me.cb_new.TabStop = False
+        Me.cb_new.Text = "新規"
+        Me.cb_new.UseVisualStyleBackColor = True
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.Panel3)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel1.Location = New System.Drawing.Point(3, 62)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(1002, 32)
+        Me.Panel1.TabIndex = 6
+        '
+        'Panel3
+        '
+        Me.Panel3.Controls.Add(Me.cb_on)
+        Me.Panel3.Controls.Add(Me.cb_off)
+        Me.Panel3.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel3.Location = New System.Drawing.Point(0, 0)
+        Me.Panel3.Margin = New System.Windows.Forms.Padding(0)
+        Me.Panel3.Name = "Panel3"
+        Me.Panel3.Size = New System.Drawing.Size(1002, 32)
+        Me.Panel3.TabIndex = 0
+        '
+        'cb_on
+        '
+        Me.cb_on.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_on.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_on.Location = New System.Drawing.Point(0, 3)
+        Me.cb_on.Name = "cb_on"
+        Me.cb_on.Size = New System.Drawing.Size(65, 28)
+        Me.cb_on.TabIndex = 13
+        Me.cb_on.TabStop = False
+        Me.cb_on.Text = "全てON"
+        Me.cb_on.UseVisualStyleBackColor = True
+        '
+        'cb_off
+        '
+        Me.cb_off.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_off.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_off.Location = New System.Drawing.Point(64, 3)
+        Me.cb_off.Name = "cb_off"
+        Me.cb_off.Size = New System.Drawing.Size(65, 28)
+        Me.cb_off.TabIndex = 14
+        Me.cb_off.TabStop = False
+        Me.cb_off.Text = "全てOFF"
+        Me.cb_off.UseVisualStyleBackColor = True
+        '
+        'GcResize1
+        '
+        Me.GcResize1.ResizePolicies.Add(ResizePolicy_Portal1)
+        Me.GcResize1.Target = Me
+        '
+        'Frm_web_soryo
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.ClientSize = New System.Drawing.Size(1008, 729)
+        Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.KeyPreview = True
+        Me.Margin = New System.Windows.Forms.Padding(4)
+        Me.Name = "Frm_web_soryo"
+        Me.Text = "送料公開"
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        CType(Me.fp_list, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.fps_list, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel3.ResumeLayout(False)
+        CType(Me.GcResize1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+
+    Friend WithEvents TableLayoutPanel1 As TableLayoutPanel
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents cb_delete As Button
+    Friend WithEvents cb_update As Button
+    Friend WithEvents cb_new As Button
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents cb_close As Button
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents cb_on As Button
+    Friend WithEvents cb_off As Button
+    Friend WithEvents fp_list As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents fps_list As FarPoint.Win.Spread.SheetView
+    Friend WithEvents GcResize1 As GrapeCity.Win.Components.GcResize
+End Class

@@ -1,0 +1,9 @@
+''' <summary>
+''' Tells the shared form which screen opened it: customer or order reception.
+''' </summary>
+Public Enum EnumParentFrm
+    ''' <summary>得意先</summary>
+    Customer = 0
+    ''' <summary>受付</summary>
+    Uketuke = 1
+End Enum

@@ -1,0 +1,48 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Cpt_label_print
+    Inherits System.ComponentModel.Component
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Public Sub New(ByVal container As System.ComponentModel.IContainer)
+        MyClass.New()
+
+        'Windows.Forms クラス コンポーネントのデザイナーで必要です。
+        If (container IsNot Nothing) Then
+            container.Add(Me)
+        End If
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Public Sub New()
+        MyBase.New()
+
+        'この呼び出しは、コンポーネント デザイナーで必要です。
+        InitializeComponent()
+
+    End Sub
+
+    'Component はコンポーネント一覧をクリーンアップするために dispose をオーバーライドします。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows Component Designer で必要です。
+    Private components As System.ComponentModel.IContainer
+
+    'メモ: 以下のプロシージャは Windows Component Designer で必要です。
+    'Windows Component Designer を使用して変更できます。  
+    'コード エディターを使って変更しないでください。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.pd = New System.Drawing.Printing.PrintDocument()
+    End Sub
+    Public WithEvents pd As System.Drawing.Printing.PrintDocument
+
+End Class

@@ -1,0 +1,50 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Cpt_label_print_or
+    Inherits System.ComponentModel.Component
+
+    'Component はコンポーネント デザイナーで必要です。
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Public Sub New(ByVal container As System.ComponentModel.IContainer)
+        MyClass.New()
+
+        'Windows.Forms クラス コンポーネント デザイナーでサポートされています
+        If (container IsNot Nothing) Then
+            container.Add(Me)
+        End If
+
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Public Sub New()
+        MyBase.New()
+
+        '           この呼び出しは、コンポーネント デザイナーで必要です。
+        InitializeComponent()
+
+    End Sub
+
+    'Component は、コンポーネント一覧をクリーンアップするために dispose をオーバーライドします。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Component デザイナーで必要です。
+    'コンポーネント デザイナーを使用して変更できます。   
+    'コード エディターを使って変更しないでください。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.pd = New System.Drawing.Printing.PrintDocument()
+
+    End Sub
+
+    Public WithEvents pd As System.Drawing.Printing.PrintDocument
+End Class

@@ -1,0 +1,632 @@
+Namespace Ds_syukeiTableAdapters
+    
+    Partial Public Class uriage_syukei_before2TableAdapter
+        Inherits Global.System.ComponentModel.Component
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, false)>  _
+        Public Overloads Overridable Function FillSBunUketukeSeikyu(ByVal dataTable As Ds_syukei.uriage_syukei_before2DataTable, ByVal dt_s As String, ByVal dt_e As String, ByVal com As String, ByVal zen_dt_s As Date, ByVal zen_dt_e As Date) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(10)
+            If (dt_s Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_s")
+            Else
+                Me.Adapter.SelectCommand.Parameters(0).Value = CType(dt_s,String)
+            End If
+            If (dt_e Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_e")
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(dt_e,String)
+            End If
+            If (com Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("com")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(com,String)
+            End If
+            Me.Adapter.SelectCommand.Parameters(3).Value = CType(zen_dt_s,Date)
+            Me.Adapter.SelectCommand.Parameters(4).Value = CType(zen_dt_e,Date)
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], false)>  _
+        Public Overloads Overridable Function GetDataBy50(ByVal dt_s As String, ByVal dt_e As String, ByVal com As String, ByVal zen_dt_s As Date, ByVal zen_dt_e As Date) As Ds_syukei.uriage_syukei_before2DataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(10)
+            If (dt_s Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_s")
+            Else
+                Me.Adapter.SelectCommand.Parameters(0).Value = CType(dt_s,String)
+            End If
+            If (dt_e Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_e")
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(dt_e,String)
+            End If
+            If (com Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("com")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(com,String)
+            End If
+            Me.Adapter.SelectCommand.Parameters(3).Value = CType(zen_dt_s,Date)
+            Me.Adapter.SelectCommand.Parameters(4).Value = CType(zen_dt_e,Date)
+            Dim dataTable As Ds_syukei.uriage_syukei_before2DataTable = New Ds_syukei.uriage_syukei_before2DataTable()
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, false)>  _
+        Public Overloads Overridable Function FillSyoHassou(ByVal dataTable As Ds_syukei.uriage_syukei_before2DataTable, ByVal dt_s As String, ByVal dt_e As String, ByVal com As String, ByVal zen_dt_s As Global.System.Nullable(Of Date), ByVal zen_dt_e As Global.System.Nullable(Of Date)) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(11)
+            If (dt_s Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_s")
+            Else
+                Me.Adapter.SelectCommand.Parameters(0).Value = CType(dt_s,String)
+            End If
+            If (dt_e Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_e")
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(dt_e,String)
+            End If
+            If (com Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("com")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(com,String)
+            End If
+            If (zen_dt_s.HasValue = true) Then
+                Me.Adapter.SelectCommand.Parameters(3).Value = CType(zen_dt_s.Value,Date)
+            Else
+                Me.Adapter.SelectCommand.Parameters(3).Value = Global.System.DBNull.Value
+            End If
+            If (zen_dt_e.HasValue = true) Then
+                Me.Adapter.SelectCommand.Parameters(4).Value = CType(zen_dt_e.Value,Date)
+            Else
+                Me.Adapter.SelectCommand.Parameters(4).Value = Global.System.DBNull.Value
+            End If
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], false)>  _
+        Public Overloads Overridable Function GetDataBy6(ByVal dt_s As String, ByVal dt_e As String, ByVal com As String, ByVal zen_dt_s As Global.System.Nullable(Of Date), ByVal zen_dt_e As Global.System.Nullable(Of Date)) As Ds_syukei.uriage_syukei_before2DataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(11)
+            If (dt_s Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_s")
+            Else
+                Me.Adapter.SelectCommand.Parameters(0).Value = CType(dt_s,String)
+            End If
+            If (dt_e Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_e")
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(dt_e,String)
+            End If
+            If (com Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("com")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(com,String)
+            End If
+            If (zen_dt_s.HasValue = true) Then
+                Me.Adapter.SelectCommand.Parameters(3).Value = CType(zen_dt_s.Value,Date)
+            Else
+                Me.Adapter.SelectCommand.Parameters(3).Value = Global.System.DBNull.Value
+            End If
+            If (zen_dt_e.HasValue = true) Then
+                Me.Adapter.SelectCommand.Parameters(4).Value = CType(zen_dt_e.Value,Date)
+            Else
+                Me.Adapter.SelectCommand.Parameters(4).Value = Global.System.DBNull.Value
+            End If
+            Dim dataTable As Ds_syukei.uriage_syukei_before2DataTable = New Ds_syukei.uriage_syukei_before2DataTable()
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, false)>  _
+        Public Overloads Overridable Function FillSyoHassouHassou(ByVal dataTable As Ds_syukei.uriage_syukei_before2DataTable, ByVal dt_s As String, ByVal dt_e As String, ByVal com As String, ByVal zen_dt_s As Global.System.Nullable(Of Date), ByVal zen_dt_e As Global.System.Nullable(Of Date)) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(12)
+            If (dt_s Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_s")
+            Else
+                Me.Adapter.SelectCommand.Parameters(0).Value = CType(dt_s,String)
+            End If
+            If (dt_e Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_e")
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(dt_e,String)
+            End If
+            If (com Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("com")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(com,String)
+            End If
+            If (zen_dt_s.HasValue = true) Then
+                Me.Adapter.SelectCommand.Parameters(3).Value = CType(zen_dt_s.Value,Date)
+            Else
+                Me.Adapter.SelectCommand.Parameters(3).Value = Global.System.DBNull.Value
+            End If
+            If (zen_dt_e.HasValue = true) Then
+                Me.Adapter.SelectCommand.Parameters(4).Value = CType(zen_dt_e.Value,Date)
+            Else
+                Me.Adapter.SelectCommand.Parameters(4).Value = Global.System.DBNull.Value
+            End If
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], false)>  _
+        Public Overloads Overridable Function GetDataBy44(ByVal dt_s As String, ByVal dt_e As String, ByVal com As String, ByVal zen_dt_s As Global.System.Nullable(Of Date), ByVal zen_dt_e As Global.System.Nullable(Of Date)) As Ds_syukei.uriage_syukei_before2DataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(12)
+            If (dt_s Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_s")
+            Else
+                Me.Adapter.SelectCommand.Parameters(0).Value = CType(dt_s,String)
+            End If
+            If (dt_e Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_e")
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(dt_e,String)
+            End If
+            If (com Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("com")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(com,String)
+            End If
+            If (zen_dt_s.HasValue = true) Then
+                Me.Adapter.SelectCommand.Parameters(3).Value = CType(zen_dt_s.Value,Date)
+            Else
+                Me.Adapter.SelectCommand.Parameters(3).Value = Global.System.DBNull.Value
+            End If
+            If (zen_dt_e.HasValue = true) Then
+                Me.Adapter.SelectCommand.Parameters(4).Value = CType(zen_dt_e.Value,Date)
+            Else
+                Me.Adapter.SelectCommand.Parameters(4).Value = Global.System.DBNull.Value
+            End If
+            Dim dataTable As Ds_syukei.uriage_syukei_before2DataTable = New Ds_syukei.uriage_syukei_before2DataTable()
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, false)>  _
+        Public Overloads Overridable Function FillSyoHassouNyukin(ByVal dataTable As Ds_syukei.uriage_syukei_before2DataTable, ByVal dt_s As String, ByVal dt_e As String, ByVal com As String, ByVal zen_dt_s As Global.System.Nullable(Of Date), ByVal zen_dt_e As Global.System.Nullable(Of Date)) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(13)
+            If (dt_s Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_s")
+            Else
+                Me.Adapter.SelectCommand.Parameters(0).Value = CType(dt_s,String)
+            End If
+            If (dt_e Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_e")
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(dt_e,String)
+            End If
+            If (com Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("com")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(com,String)
+            End If
+            If (zen_dt_s.HasValue = true) Then
+                Me.Adapter.SelectCommand.Parameters(3).Value = CType(zen_dt_s.Value,Date)
+            Else
+                Me.Adapter.SelectCommand.Parameters(3).Value = Global.System.DBNull.Value
+            End If
+            If (zen_dt_e.HasValue = true) Then
+                Me.Adapter.SelectCommand.Parameters(4).Value = CType(zen_dt_e.Value,Date)
+            Else
+                Me.Adapter.SelectCommand.Parameters(4).Value = Global.System.DBNull.Value
+            End If
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], false)>  _
+        Public Overloads Overridable Function GetDataBy46(ByVal dt_s As String, ByVal dt_e As String, ByVal com As String, ByVal zen_dt_s As Global.System.Nullable(Of Date), ByVal zen_dt_e As Global.System.Nullable(Of Date)) As Ds_syukei.uriage_syukei_before2DataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(13)
+            If (dt_s Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_s")
+            Else
+                Me.Adapter.SelectCommand.Parameters(0).Value = CType(dt_s,String)
+            End If
+            If (dt_e Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_e")
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(dt_e,String)
+            End If
+            If (com Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("com")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(com,String)
+            End If
+            If (zen_dt_s.HasValue = true) Then
+                Me.Adapter.SelectCommand.Parameters(3).Value = CType(zen_dt_s.Value,Date)
+            Else
+                Me.Adapter.SelectCommand.Parameters(3).Value = Global.System.DBNull.Value
+            End If
+            If (zen_dt_e.HasValue = true) Then
+                Me.Adapter.SelectCommand.Parameters(4).Value = CType(zen_dt_e.Value,Date)
+            Else
+                Me.Adapter.SelectCommand.Parameters(4).Value = Global.System.DBNull.Value
+            End If
+            Dim dataTable As Ds_syukei.uriage_syukei_before2DataTable = New Ds_syukei.uriage_syukei_before2DataTable()
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, false)>  _
+        Public Overloads Overridable Function FillSyoHassouSeikyu(ByVal dataTable As Ds_syukei.uriage_syukei_before2DataTable, ByVal dt_s As String, ByVal dt_e As String, ByVal com As String, ByVal zen_dt_s As Global.System.Nullable(Of Date), ByVal zen_dt_e As Global.System.Nullable(Of Date)) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(14)
+            If (dt_s Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_s")
+            Else
+                Me.Adapter.SelectCommand.Parameters(0).Value = CType(dt_s,String)
+            End If
+            If (dt_e Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_e")
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(dt_e,String)
+            End If
+            If (com Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("com")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(com,String)
+            End If
+            If (zen_dt_s.HasValue = true) Then
+                Me.Adapter.SelectCommand.Parameters(3).Value = CType(zen_dt_s.Value,Date)
+            Else
+                Me.Adapter.SelectCommand.Parameters(3).Value = Global.System.DBNull.Value
+            End If
+            If (zen_dt_e.HasValue = true) Then
+                Me.Adapter.SelectCommand.Parameters(4).Value = CType(zen_dt_e.Value,Date)
+            Else
+                Me.Adapter.SelectCommand.Parameters(4).Value = Global.System.DBNull.Value
+            End If
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], false)>  _
+        Public Overloads Overridable Function GetDataBy45(ByVal dt_s As String, ByVal dt_e As String, ByVal com As String, ByVal zen_dt_s As Global.System.Nullable(Of Date), ByVal zen_dt_e As Global.System.Nullable(Of Date)) As Ds_syukei.uriage_syukei_before2DataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(14)
+            If (dt_s Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_s")
+            Else
+                Me.Adapter.SelectCommand.Parameters(0).Value = CType(dt_s,String)
+            End If
+            If (dt_e Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_e")
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(dt_e,String)
+            End If
+            If (com Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("com")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(com,String)
+            End If
+            If (zen_dt_s.HasValue = true) Then
+                Me.Adapter.SelectCommand.Parameters(3).Value = CType(zen_dt_s.Value,Date)
+            Else
+                Me.Adapter.SelectCommand.Parameters(3).Value = Global.System.DBNull.Value
+            End If
+            If (zen_dt_e.HasValue = true) Then
+                Me.Adapter.SelectCommand.Parameters(4).Value = CType(zen_dt_e.Value,Date)
+            Else
+                Me.Adapter.SelectCommand.Parameters(4).Value = Global.System.DBNull.Value
+            End If
+            Dim dataTable As Ds_syukei.uriage_syukei_before2DataTable = New Ds_syukei.uriage_syukei_before2DataTable()
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, false)>  _
+        Public Overloads Overridable Function FillSyoUketuke(ByVal dataTable As Ds_syukei.uriage_syukei_before2DataTable, ByVal dt_s As String, ByVal dt_e As String, ByVal com As String, ByVal zen_dt_s As Date, ByVal zen_dt_e As Date) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(15)
+            If (dt_s Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_s")
+            Else
+                Me.Adapter.SelectCommand.Parameters(0).Value = CType(dt_s,String)
+            End If
+            If (dt_e Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_e")
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(dt_e,String)
+            End If
+            If (com Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("com")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(com,String)
+            End If
+            Me.Adapter.SelectCommand.Parameters(3).Value = CType(zen_dt_s,Date)
+            Me.Adapter.SelectCommand.Parameters(4).Value = CType(zen_dt_e,Date)
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], false)>  _
+        Public Overloads Overridable Function GetDataBy5(ByVal dt_s As String, ByVal dt_e As String, ByVal com As String, ByVal zen_dt_s As Date, ByVal zen_dt_e As Date) As Ds_syukei.uriage_syukei_before2DataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(15)
+            If (dt_s Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_s")
+            Else
+                Me.Adapter.SelectCommand.Parameters(0).Value = CType(dt_s,String)
+            End If
+            If (dt_e Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_e")
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(dt_e,String)
+            End If
+            If (com Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("com")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(com,String)
+            End If
+            Me.Adapter.SelectCommand.Parameters(3).Value = CType(zen_dt_s,Date)
+            Me.Adapter.SelectCommand.Parameters(4).Value = CType(zen_dt_e,Date)
+            Dim dataTable As Ds_syukei.uriage_syukei_before2DataTable = New Ds_syukei.uriage_syukei_before2DataTable()
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, false)>  _
+        Public Overloads Overridable Function FillSyoUketukeHassou(ByVal dataTable As Ds_syukei.uriage_syukei_before2DataTable, ByVal dt_s As String, ByVal dt_e As String, ByVal com As String, ByVal zen_dt_s As Date, ByVal zen_dt_e As Date) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(16)
+            If (dt_s Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_s")
+            Else
+                Me.Adapter.SelectCommand.Parameters(0).Value = CType(dt_s,String)
+            End If
+            If (dt_e Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_e")
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(dt_e,String)
+            End If
+            If (com Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("com")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(com,String)
+            End If
+            Me.Adapter.SelectCommand.Parameters(3).Value = CType(zen_dt_s,Date)
+            Me.Adapter.SelectCommand.Parameters(4).Value = CType(zen_dt_e,Date)
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], false)>  _
+        Public Overloads Overridable Function GetDataBy41(ByVal dt_s As String, ByVal dt_e As String, ByVal com As String, ByVal zen_dt_s As Date, ByVal zen_dt_e As Date) As Ds_syukei.uriage_syukei_before2DataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(16)
+            If (dt_s Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_s")
+            Else
+                Me.Adapter.SelectCommand.Parameters(0).Value = CType(dt_s,String)
+            End If
+            If (dt_e Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_e")
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(dt_e,String)
+            End If
+            If (com Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("com")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(com,String)
+            End If
+            Me.Adapter.SelectCommand.Parameters(3).Value = CType(zen_dt_s,Date)
+            Me.Adapter.SelectCommand.Parameters(4).Value = CType(zen_dt_e,Date)
+            Dim dataTable As Ds_syukei.uriage_syukei_before2DataTable = New Ds_syukei.uriage_syukei_before2DataTable()
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, false)>  _
+        Public Overloads Overridable Function FillSyoUketukeNotPrint(ByVal dataTable As Ds_syukei.uriage_syukei_before2DataTable, ByVal dt_s As String, ByVal dt_e As String, ByVal com As String, ByVal zen_dt_s As Date, ByVal zen_dt_e As Date) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(17)
+            If (dt_s Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_s")
+            Else
+                Me.Adapter.SelectCommand.Parameters(0).Value = CType(dt_s,String)
+            End If
+            If (dt_e Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_e")
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(dt_e,String)
+            End If
+            If (com Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("com")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(com,String)
+            End If
+            Me.Adapter.SelectCommand.Parameters(3).Value = CType(zen_dt_s,Date)
+            Me.Adapter.SelectCommand.Parameters(4).Value = CType(zen_dt_e,Date)
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], false)>  _
+        Public Overloads Overridable Function GetDataBy39(ByVal dt_s As String, ByVal dt_e As String, ByVal com As String, ByVal zen_dt_s As Date, ByVal zen_dt_e As Date) As Ds_syukei.uriage_syukei_before2DataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(17)
+            If (dt_s Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_s")
+            Else
+                Me.Adapter.SelectCommand.Parameters(0).Value = CType(dt_s,String)
+            End If
+            If (dt_e Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_e")
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(dt_e,String)
+            End If
+            If (com Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("com")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(com,String)
+            End If
+            Me.Adapter.SelectCommand.Parameters(3).Value = CType(zen_dt_s,Date)
+            Me.Adapter.SelectCommand.Parameters(4).Value = CType(zen_dt_e,Date)
+            Dim dataTable As Ds_syukei.uriage_syukei_before2DataTable = New Ds_syukei.uriage_syukei_before2DataTable()
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, false)>  _
+        Public Overloads Overridable Function FillSyoUketukeNyukin(ByVal dataTable As Ds_syukei.uriage_syukei_before2DataTable, ByVal dt_s As String, ByVal dt_e As String, ByVal com As String, ByVal zen_dt_s As Date, ByVal zen_dt_e As Date) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(18)
+            If (dt_s Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_s")
+            Else
+                Me.Adapter.SelectCommand.Parameters(0).Value = CType(dt_s,String)
+            End If
+            If (dt_e Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_e")
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(dt_e,String)
+            End If
+            If (com Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("com")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(com,String)
+            End If
+            Me.Adapter.SelectCommand.Parameters(3).Value = CType(zen_dt_s,Date)
+            Me.Adapter.SelectCommand.Parameters(4).Value = CType(zen_dt_e,Date)
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], false)>  _
+        Public Overloads Overridable Function GetDataBy43(ByVal dt_s As String, ByVal dt_e As String, ByVal com As String, ByVal zen_dt_s As Date, ByVal zen_dt_e As Date) As Ds_syukei.uriage_syukei_before2DataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(18)
+            If (dt_s Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_s")
+            Else
+                Me.Adapter.SelectCommand.Parameters(0).Value = CType(dt_s,String)
+            End If
+            If (dt_e Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_e")
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(dt_e,String)
+            End If
+            If (com Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("com")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(com,String)
+            End If
+            Me.Adapter.SelectCommand.Parameters(3).Value = CType(zen_dt_s,Date)
+            Me.Adapter.SelectCommand.Parameters(4).Value = CType(zen_dt_e,Date)
+            Dim dataTable As Ds_syukei.uriage_syukei_before2DataTable = New Ds_syukei.uriage_syukei_before2DataTable()
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, false)>  _
+        Public Overloads Overridable Function FillSyoUketukePrint(ByVal dataTable As Ds_syukei.uriage_syukei_before2DataTable, ByVal dt_s As String, ByVal dt_e As String, ByVal com As String, ByVal zen_dt_s As Date, ByVal zen_dt_e As Date) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(19)
+            If (dt_s Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_s")
+            Else
+                Me.Adapter.SelectCommand.Parameters(0).Value = CType(dt_s,String)
+            End If
+            If (dt_e Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_e")
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(dt_e,String)
+            End If
+            If (com Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("com")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(com,String)
+            End If
+            Me.Adapter.SelectCommand.Parameters(3).Value = CType(zen_dt_s,Date)
+            Me.Adapter.SelectCommand.Parameters(4).Value = CType(zen_dt_e,Date)
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], false)>  _
+        Public Overloads Overridable Function GetDataBy40(ByVal dt_s As String, ByVal dt_e As String, ByVal com As String, ByVal zen_dt_s As Date, ByVal zen_dt_e As Date) As Ds_syukei.uriage_syukei_before2DataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(19)
+            If (dt_s Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_s")
+            Else
+                Me.Adapter.SelectCommand.Parameters(0).Value = CType(dt_s,String)
+            End If
+            If (dt_e Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("dt_e")
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(dt_e,String)
+            End If
+            If (com Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("com")
+            Else
+                Me.Adapter.SelectCommand.Parameters(2).Value = CType(com,String)
+            End If
+            Me.Adapter.SelectCommand.Parameters(3).Value = CType(zen_dt_s,Date)
+            Me.Adapter.SelectCommand.Parameters(4).Value = CType(zen_dt_e,Date)
+            Dim dataTable As Ds_syukei.uriage_syukei_before2DataTable = New Ds_syukei.uriage_syukei_before2DataTable()
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+    End Class
+    
+End Namespace

@@ -1,0 +1,7 @@
+Partial Class ds_data
+
+    Partial Public Class CustomerDataTable
+
+    End Class
+
+End Class

@@ -1,0 +1,5 @@
+Partial Class daList
+    Partial Class yoteisyukeiDataTable
+    End Class
+
+End Class

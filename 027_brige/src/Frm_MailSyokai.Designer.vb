@@ -1,0 +1,1042 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Frm_MailSyokai
+    Inherits System.Windows.Forms.Form
+
+    'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows フォーム デザイナで必要です。
+    Private components As System.ComponentModel.IContainer
+
+    'メモ: 以下のプロシージャは Windows フォーム デザイナで必要です。
+    'Windows フォーム デザイナを使用して変更できます。  
+    'コード エディタを使って変更しないでください。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim checkstyle As FarPoint.Win.Spread.NamedStyle = New FarPoint.Win.Spread.NamedStyle("checkstyle")
+        Dim CheckBoxCellType1 As FarPoint.Win.Spread.CellType.CheckBoxCellType = New FarPoint.Win.Spread.CellType.CheckBoxCellType()
+        Dim datestyleWithBackColor As FarPoint.Win.Spread.NamedStyle = New FarPoint.Win.Spread.NamedStyle("datestyleWithBackColor")
+        Dim DateTimeCellType1 As FarPoint.Win.Spread.CellType.DateTimeCellType = New FarPoint.Win.Spread.CellType.DateTimeCellType()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_MailSyokai))
+        Dim buttonstyle As FarPoint.Win.Spread.NamedStyle = New FarPoint.Win.Spread.NamedStyle("buttonstyle")
+        Dim ButtonCellType1 As FarPoint.Win.Spread.CellType.ButtonCellType = New FarPoint.Win.Spread.CellType.ButtonCellType()
+        Dim centeralign As FarPoint.Win.Spread.NamedStyle = New FarPoint.Win.Spread.NamedStyle("centeralign")
+        Dim TextCellType1 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim leftalign As FarPoint.Win.Spread.NamedStyle = New FarPoint.Win.Spread.NamedStyle("leftalign")
+        Dim TextCellType9 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim rightalign As FarPoint.Win.Spread.NamedStyle = New FarPoint.Win.Spread.NamedStyle("rightalign")
+        Dim TextCellType10 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim datestyle As FarPoint.Win.Spread.NamedStyle = New FarPoint.Win.Spread.NamedStyle("datestyle")
+        Dim DateTimeCellType2 As FarPoint.Win.Spread.CellType.DateTimeCellType = New FarPoint.Win.Spread.CellType.DateTimeCellType()
+        Dim numericstyle As FarPoint.Win.Spread.NamedStyle = New FarPoint.Win.Spread.NamedStyle("numericstyle")
+        Dim NumberCellType1 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        Dim cultureInfo1 As System.Globalization.CultureInfo = New System.Globalization.CultureInfo("ja-JP", False)
+        Dim ButtonCellType2 As FarPoint.Win.Spread.CellType.ButtonCellType = New FarPoint.Win.Spread.CellType.ButtonCellType()
+        Dim TextCellType2 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType3 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType4 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType5 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType6 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType7 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType8 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType11 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType12 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType13 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType14 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.cb_search = New System.Windows.Forms.Button()
+        Me.cmb_syobun = New System.Windows.Forms.ComboBox()
+        Me.cmb_syohin = New System.Windows.Forms.ComboBox()
+        Me.rb_syobun = New System.Windows.Forms.RadioButton()
+        Me.rb_syohin = New System.Windows.Forms.RadioButton()
+        Me.pnl_joken = New System.Windows.Forms.Panel()
+        Me.rb10 = New System.Windows.Forms.RadioButton()
+        Me.txt_no1 = New ExTextBoxs.ExTextBox()
+        Me.txt_no2 = New ExTextBoxs.ExTextBox()
+        Me.cb_manual_clae = New System.Windows.Forms.Button()
+        Me.rb9 = New System.Windows.Forms.RadioButton()
+        Me.dtp_hidukee = New ExTextBoxs.ExTextBox()
+        Me.cb_manual_cals = New System.Windows.Forms.Button()
+        Me.lbl_kara = New System.Windows.Forms.Label()
+        Me.dtp_hidukes = New ExTextBoxs.ExTextBox()
+        Me.rb8 = New System.Windows.Forms.RadioButton()
+        Me.rb7 = New System.Windows.Forms.RadioButton()
+        Me.rb4 = New System.Windows.Forms.RadioButton()
+        Me.rb3 = New System.Windows.Forms.RadioButton()
+        Me.rb6 = New System.Windows.Forms.RadioButton()
+        Me.rb2 = New System.Windows.Forms.RadioButton()
+        Me.rb1 = New System.Windows.Forms.RadioButton()
+        Me.rb5 = New System.Windows.Forms.RadioButton()
+        Me.cbo_dentype = New System.Windows.Forms.ComboBox()
+        Me.cbo_tekiyo = New System.Windows.Forms.ComboBox()
+        Me.txt_sitei = New ExTextBoxs.ExTextBox()
+        Me.gb_custkbn = New System.Windows.Forms.GroupBox()
+        Me.rb_seikyu = New System.Windows.Forms.RadioButton()
+        Me.rb_todoke = New System.Windows.Forms.RadioButton()
+        Me.rb_irai = New System.Windows.Forms.RadioButton()
+        Me.rb_all = New System.Windows.Forms.RadioButton()
+        Me.gb_hiduke = New System.Windows.Forms.GroupBox()
+        Me.cb_uke_calendare = New System.Windows.Forms.Button()
+        Me.cb_uke_calendars = New System.Windows.Forms.Button()
+        Me.dtp_e = New ExTextBoxs.ExTextBox()
+        Me.dtp_s = New ExTextBoxs.ExTextBox()
+        Me.mtb_me = New ExTextBoxs.ExTextBox()
+        Me.mtb_ms = New ExTextBoxs.ExTextBox()
+        Me.mtb_y = New ExTextBoxs.ExTextBox()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.rb_dt2 = New System.Windows.Forms.RadioButton()
+        Me.rb_dt1 = New System.Windows.Forms.RadioButton()
+        Me.fp_list = New FarPoint.Win.Spread.FpSpread()
+        Me.fps_list = New FarPoint.Win.Spread.SheetView()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.cb_close = New System.Windows.Forms.Button()
+        Me.cmsjikan = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.TableLayoutPanel1.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        Me.pnl_joken.SuspendLayout()
+        Me.gb_custkbn.SuspendLayout()
+        Me.gb_hiduke.SuspendLayout()
+        CType(Me.fp_list, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.fps_list, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel2.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.ColumnCount = 1
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.Panel1, 0, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.fp_list, 0, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.Panel2, 0, 0)
+        Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(0, 0)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.TableLayoutPanel1.RowCount = 2
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 59.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 150.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(1020, 623)
+        Me.TableLayoutPanel1.TabIndex = 0
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.cb_search)
+        Me.Panel1.Controls.Add(Me.cmb_syobun)
+        Me.Panel1.Controls.Add(Me.cmb_syohin)
+        Me.Panel1.Controls.Add(Me.rb_syobun)
+        Me.Panel1.Controls.Add(Me.rb_syohin)
+        Me.Panel1.Controls.Add(Me.pnl_joken)
+        Me.Panel1.Controls.Add(Me.gb_custkbn)
+        Me.Panel1.Controls.Add(Me.gb_hiduke)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel1.Location = New System.Drawing.Point(3, 62)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(1014, 144)
+        Me.Panel1.TabIndex = 0
+        '
+        'cb_search
+        '
+        Me.cb_search.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_search.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_search.Location = New System.Drawing.Point(710, 108)
+        Me.cb_search.Name = "cb_search"
+        Me.cb_search.Size = New System.Drawing.Size(143, 37)
+        Me.cb_search.TabIndex = 31
+        Me.cb_search.Text = "検索"
+        Me.cb_search.UseVisualStyleBackColor = True
+        '
+        'cmb_syobun
+        '
+        Me.cmb_syobun.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmb_syobun.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cmb_syobun.FormattingEnabled = True
+        Me.cmb_syobun.Location = New System.Drawing.Point(405, 108)
+        Me.cmb_syobun.Name = "cmb_syobun"
+        Me.cmb_syobun.Size = New System.Drawing.Size(244, 24)
+        Me.cmb_syobun.TabIndex = 7
+        '
+        'cmb_syohin
+        '
+        Me.cmb_syohin.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmb_syohin.Enabled = False
+        Me.cmb_syohin.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cmb_syohin.FormattingEnabled = True
+        Me.cmb_syohin.Location = New System.Drawing.Point(74, 108)
+        Me.cmb_syohin.Name = "cmb_syohin"
+        Me.cmb_syohin.Size = New System.Drawing.Size(220, 24)
+        Me.cmb_syohin.TabIndex = 5
+        '
+        'rb_syobun
+        '
+        Me.rb_syobun.AutoSize = True
+        Me.rb_syobun.Checked = True
+        Me.rb_syobun.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.rb_syobun.Location = New System.Drawing.Point(309, 109)
+        Me.rb_syobun.Name = "rb_syobun"
+        Me.rb_syobun.Size = New System.Drawing.Size(90, 20)
+        Me.rb_syobun.TabIndex = 6
+        Me.rb_syobun.TabStop = True
+        Me.rb_syobun.Text = "商品分類"
+        Me.rb_syobun.UseVisualStyleBackColor = True
+        '
+        'rb_syohin
+        '
+        Me.rb_syohin.AutoSize = True
+        Me.rb_syohin.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.rb_syohin.Location = New System.Drawing.Point(10, 109)
+        Me.rb_syohin.Name = "rb_syohin"
+        Me.rb_syohin.Size = New System.Drawing.Size(58, 20)
+        Me.rb_syohin.TabIndex = 4
+        Me.rb_syohin.Text = "商品"
+        Me.rb_syohin.UseVisualStyleBackColor = True
+        '
+        'pnl_joken
+        '
+        Me.pnl_joken.Controls.Add(Me.rb10)
+        Me.pnl_joken.Controls.Add(Me.txt_no1)
+        Me.pnl_joken.Controls.Add(Me.txt_no2)
+        Me.pnl_joken.Controls.Add(Me.cb_manual_clae)
+        Me.pnl_joken.Controls.Add(Me.rb9)
+        Me.pnl_joken.Controls.Add(Me.dtp_hidukee)
+        Me.pnl_joken.Controls.Add(Me.cb_manual_cals)
+        Me.pnl_joken.Controls.Add(Me.lbl_kara)
+        Me.pnl_joken.Controls.Add(Me.dtp_hidukes)
+        Me.pnl_joken.Controls.Add(Me.rb8)
+        Me.pnl_joken.Controls.Add(Me.rb7)
+        Me.pnl_joken.Controls.Add(Me.rb4)
+        Me.pnl_joken.Controls.Add(Me.rb3)
+        Me.pnl_joken.Controls.Add(Me.rb6)
+        Me.pnl_joken.Controls.Add(Me.rb2)
+        Me.pnl_joken.Controls.Add(Me.rb1)
+        Me.pnl_joken.Controls.Add(Me.rb5)
+        Me.pnl_joken.Controls.Add(Me.cbo_dentype)
+        Me.pnl_joken.Controls.Add(Me.cbo_tekiyo)
+        Me.pnl_joken.Controls.Add(Me.txt_sitei)
+        Me.pnl_joken.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.pnl_joken.Location = New System.Drawing.Point(313, 42)
+        Me.pnl_joken.Name = "pnl_joken"
+        Me.pnl_joken.Size = New System.Drawing.Size(692, 61)
+        Me.pnl_joken.TabIndex = 4
+        '
+        'rb10
+        '
+        Me.rb10.Location = New System.Drawing.Point(155, 29)
+        Me.rb10.Name = "rb10"
+        Me.rb10.Size = New System.Drawing.Size(95, 20)
+        Me.rb10.TabIndex = 24
+        Me.rb10.Text = "発送予定日"
+        Me.rb10.UseVisualStyleBackColor = True
+        Me.rb10.Visible = False
+        '
+        'txt_no1
+        '
+        Me.txt_no1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.半角数字
+        Me.txt_no1.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.txt_no1.Format = "000000"
+        Me.txt_no1.GetNonFormatText = ""
+        Me.txt_no1.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.txt_no1.Location = New System.Drawing.Point(423, 3)
+        Me.txt_no1.MaxLength = 6
+        Me.txt_no1.Name = "txt_no1"
+        Me.txt_no1.OriginalText = ""
+        Me.txt_no1.Size = New System.Drawing.Size(58, 23)
+        Me.txt_no1.TabIndex = 9
+        Me.txt_no1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'txt_no2
+        '
+        Me.txt_no2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.半角数字
+        Me.txt_no2.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.txt_no2.Format = "000000"
+        Me.txt_no2.GetNonFormatText = ""
+        Me.txt_no2.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.txt_no2.Location = New System.Drawing.Point(423, 32)
+        Me.txt_no2.MaxLength = 6
+        Me.txt_no2.Name = "txt_no2"
+        Me.txt_no2.OriginalText = ""
+        Me.txt_no2.Size = New System.Drawing.Size(58, 23)
+        Me.txt_no2.TabIndex = 10
+        Me.txt_no2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'cb_manual_clae
+        '
+        Me.cb_manual_clae.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_manual_clae.Font = New System.Drawing.Font("ＭＳ ゴシック", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_manual_clae.Location = New System.Drawing.Point(515, 32)
+        Me.cb_manual_clae.Name = "cb_manual_clae"
+        Me.cb_manual_clae.Size = New System.Drawing.Size(25, 23)
+        Me.cb_manual_clae.TabIndex = 16
+        Me.cb_manual_clae.TabStop = False
+        Me.cb_manual_clae.Text = "▼"
+        Me.cb_manual_clae.UseVisualStyleBackColor = True
+        '
+        'rb9
+        '
+        Me.rb9.Location = New System.Drawing.Point(155, 6)
+        Me.rb9.Name = "rb9"
+        Me.rb9.Size = New System.Drawing.Size(88, 20)
+        Me.rb9.TabIndex = 2
+        Me.rb9.Text = "受付番号"
+        Me.rb9.UseVisualStyleBackColor = True
+        '
+        'dtp_hidukee
+        '
+        Me.dtp_hidukee.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.日付数字
+        Me.dtp_hidukee.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.dtp_hidukee.Format = "yyyy/MM/dd"
+        Me.dtp_hidukee.GetNonFormatText = ""
+        Me.dtp_hidukee.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.dtp_hidukee.Location = New System.Drawing.Point(423, 32)
+        Me.dtp_hidukee.MaxLength = 10
+        Me.dtp_hidukee.Name = "dtp_hidukee"
+        Me.dtp_hidukee.OriginalText = ""
+        Me.dtp_hidukee.Size = New System.Drawing.Size(91, 23)
+        Me.dtp_hidukee.TabIndex = 12
+        Me.dtp_hidukee.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'cb_manual_cals
+        '
+        Me.cb_manual_cals.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_manual_cals.Font = New System.Drawing.Font("ＭＳ ゴシック", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_manual_cals.Location = New System.Drawing.Point(515, 3)
+        Me.cb_manual_cals.Name = "cb_manual_cals"
+        Me.cb_manual_cals.Size = New System.Drawing.Size(25, 23)
+        Me.cb_manual_cals.TabIndex = 15
+        Me.cb_manual_cals.TabStop = False
+        Me.cb_manual_cals.Text = "▼"
+        Me.cb_manual_cals.UseVisualStyleBackColor = True
+        '
+        'lbl_kara
+        '
+        Me.lbl_kara.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.lbl_kara.Location = New System.Drawing.Point(399, 28)
+        Me.lbl_kara.Name = "lbl_kara"
+        Me.lbl_kara.Size = New System.Drawing.Size(23, 22)
+        Me.lbl_kara.TabIndex = 23
+        Me.lbl_kara.Text = "～"
+        Me.lbl_kara.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'dtp_hidukes
+        '
+        Me.dtp_hidukes.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.日付数字
+        Me.dtp_hidukes.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.dtp_hidukes.Format = "yyyy/MM/dd"
+        Me.dtp_hidukes.GetNonFormatText = ""
+        Me.dtp_hidukes.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.dtp_hidukes.Location = New System.Drawing.Point(423, 3)
+        Me.dtp_hidukes.MaxLength = 10
+        Me.dtp_hidukes.Name = "dtp_hidukes"
+        Me.dtp_hidukes.OriginalText = ""
+        Me.dtp_hidukes.Size = New System.Drawing.Size(91, 23)
+        Me.dtp_hidukes.TabIndex = 11
+        Me.dtp_hidukes.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'rb8
+        '
+        Me.rb8.Location = New System.Drawing.Point(155, 28)
+        Me.rb8.Name = "rb8"
+        Me.rb8.Size = New System.Drawing.Size(95, 20)
+        Me.rb8.TabIndex = 8
+        Me.rb8.Text = "注文メモ"
+        Me.rb8.UseVisualStyleBackColor = True
+        '
+        'rb7
+        '
+        Me.rb7.Location = New System.Drawing.Point(324, 6)
+        Me.rb7.Name = "rb7"
+        Me.rb7.Size = New System.Drawing.Size(96, 20)
+        Me.rb7.TabIndex = 4
+        Me.rb7.Text = "配達希望日"
+        Me.rb7.UseVisualStyleBackColor = True
+        '
+        'rb4
+        '
+        Me.rb4.Location = New System.Drawing.Point(255, 6)
+        Me.rb4.Name = "rb4"
+        Me.rb4.Size = New System.Drawing.Size(58, 20)
+        Me.rb4.TabIndex = 3
+        Me.rb4.Text = "摘要"
+        Me.rb4.UseVisualStyleBackColor = True
+        '
+        'rb3
+        '
+        Me.rb3.Location = New System.Drawing.Point(255, 28)
+        Me.rb3.Name = "rb3"
+        Me.rb3.Size = New System.Drawing.Size(98, 20)
+        Me.rb3.TabIndex = 7
+        Me.rb3.Text = "送り状種類"
+        Me.rb3.UseVisualStyleBackColor = True
+        '
+        'rb6
+        '
+        Me.rb6.Location = New System.Drawing.Point(71, 28)
+        Me.rb6.Name = "rb6"
+        Me.rb6.Size = New System.Drawing.Size(84, 20)
+        Me.rb6.TabIndex = 6
+        Me.rb6.Text = "電話番号"
+        Me.rb6.UseVisualStyleBackColor = True
+        '
+        'rb2
+        '
+        Me.rb2.Location = New System.Drawing.Point(71, 6)
+        Me.rb2.Name = "rb2"
+        Me.rb2.Size = New System.Drawing.Size(84, 20)
+        Me.rb2.TabIndex = 1
+        Me.rb2.Text = "住所"
+        Me.rb2.UseVisualStyleBackColor = True
+        '
+        'rb1
+        '
+        Me.rb1.Location = New System.Drawing.Point(13, 6)
+        Me.rb1.Name = "rb1"
+        Me.rb1.Size = New System.Drawing.Size(53, 20)
+        Me.rb1.TabIndex = 0
+        Me.rb1.Text = "氏名"
+        Me.rb1.UseVisualStyleBackColor = True
+        '
+        'rb5
+        '
+        Me.rb5.Location = New System.Drawing.Point(13, 28)
+        Me.rb5.Name = "rb5"
+        Me.rb5.Size = New System.Drawing.Size(53, 20)
+        Me.rb5.TabIndex = 5
+        Me.rb5.Text = "ｶﾅ"
+        Me.rb5.UseVisualStyleBackColor = True
+        '
+        'cbo_dentype
+        '
+        Me.cbo_dentype.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cbo_dentype.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cbo_dentype.FormattingEnabled = True
+        Me.cbo_dentype.Location = New System.Drawing.Point(423, 2)
+        Me.cbo_dentype.Name = "cbo_dentype"
+        Me.cbo_dentype.Size = New System.Drawing.Size(265, 23)
+        Me.cbo_dentype.TabIndex = 14
+        '
+        'cbo_tekiyo
+        '
+        Me.cbo_tekiyo.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cbo_tekiyo.FormattingEnabled = True
+        Me.cbo_tekiyo.ImeMode = System.Windows.Forms.ImeMode.Hiragana
+        Me.cbo_tekiyo.Location = New System.Drawing.Point(423, 2)
+        Me.cbo_tekiyo.Name = "cbo_tekiyo"
+        Me.cbo_tekiyo.Size = New System.Drawing.Size(265, 23)
+        Me.cbo_tekiyo.TabIndex = 22
+        '
+        'txt_sitei
+        '
+        Me.txt_sitei.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.txt_sitei.GetNonFormatText = ""
+        Me.txt_sitei.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.txt_sitei.Location = New System.Drawing.Point(423, 2)
+        Me.txt_sitei.MaxLength = 30
+        Me.txt_sitei.Name = "txt_sitei"
+        Me.txt_sitei.OriginalText = ""
+        Me.txt_sitei.Size = New System.Drawing.Size(247, 23)
+        Me.txt_sitei.TabIndex = 13
+        '
+        'gb_custkbn
+        '
+        Me.gb_custkbn.Controls.Add(Me.rb_seikyu)
+        Me.gb_custkbn.Controls.Add(Me.rb_todoke)
+        Me.gb_custkbn.Controls.Add(Me.rb_irai)
+        Me.gb_custkbn.Controls.Add(Me.rb_all)
+        Me.gb_custkbn.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.gb_custkbn.Location = New System.Drawing.Point(313, -1)
+        Me.gb_custkbn.Name = "gb_custkbn"
+        Me.gb_custkbn.Size = New System.Drawing.Size(342, 40)
+        Me.gb_custkbn.TabIndex = 1
+        Me.gb_custkbn.TabStop = False
+        '
+        'rb_seikyu
+        '
+        Me.rb_seikyu.Location = New System.Drawing.Point(259, 14)
+        Me.rb_seikyu.Name = "rb_seikyu"
+        Me.rb_seikyu.Size = New System.Drawing.Size(74, 22)
+        Me.rb_seikyu.TabIndex = 3
+        Me.rb_seikyu.Text = "請求先"
+        Me.rb_seikyu.UseVisualStyleBackColor = True
+        '
+        'rb_todoke
+        '
+        Me.rb_todoke.Location = New System.Drawing.Point(177, 14)
+        Me.rb_todoke.Name = "rb_todoke"
+        Me.rb_todoke.Size = New System.Drawing.Size(74, 22)
+        Me.rb_todoke.TabIndex = 2
+        Me.rb_todoke.Text = "届け先"
+        Me.rb_todoke.UseVisualStyleBackColor = True
+        '
+        'rb_irai
+        '
+        Me.rb_irai.Location = New System.Drawing.Point(95, 14)
+        Me.rb_irai.Name = "rb_irai"
+        Me.rb_irai.Size = New System.Drawing.Size(74, 22)
+        Me.rb_irai.TabIndex = 1
+        Me.rb_irai.Text = "依頼主"
+        Me.rb_irai.UseVisualStyleBackColor = True
+        '
+        'rb_all
+        '
+        Me.rb_all.Checked = True
+        Me.rb_all.Location = New System.Drawing.Point(13, 14)
+        Me.rb_all.Name = "rb_all"
+        Me.rb_all.Size = New System.Drawing.Size(74, 22)
+        Me.rb_all.TabIndex = 0
+        Me.rb_all.TabStop = True
+        Me.rb_all.Text = "全部"
+        Me.rb_all.UseVisualStyleBackColor = True
+        '
+        'gb_hiduke
+        '
+        Me.gb_hiduke.Controls.Add(Me.cb_uke_calendare)
+        Me.gb_hiduke.Controls.Add(Me.cb_uke_calendars)
+        Me.gb_hiduke.Controls.Add(Me.dtp_e)
+        Me.gb_hiduke.Controls.Add(Me.dtp_s)
+        Me.gb_hiduke.Controls.Add(Me.mtb_me)
+        Me.gb_hiduke.Controls.Add(Me.mtb_ms)
+        Me.gb_hiduke.Controls.Add(Me.mtb_y)
+        Me.gb_hiduke.Controls.Add(Me.Label5)
+        Me.gb_hiduke.Controls.Add(Me.Label4)
+        Me.gb_hiduke.Controls.Add(Me.Label3)
+        Me.gb_hiduke.Controls.Add(Me.Label2)
+        Me.gb_hiduke.Controls.Add(Me.Label1)
+        Me.gb_hiduke.Controls.Add(Me.rb_dt2)
+        Me.gb_hiduke.Controls.Add(Me.rb_dt1)
+        Me.gb_hiduke.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.gb_hiduke.Location = New System.Drawing.Point(4, 13)
+        Me.gb_hiduke.Name = "gb_hiduke"
+        Me.gb_hiduke.Size = New System.Drawing.Size(307, 90)
+        Me.gb_hiduke.TabIndex = 0
+        Me.gb_hiduke.TabStop = False
+        Me.gb_hiduke.Text = "受付日を指定してください"
+        '
+        'cb_uke_calendare
+        '
+        Me.cb_uke_calendare.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_uke_calendare.Font = New System.Drawing.Font("ＭＳ ゴシック", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_uke_calendare.Location = New System.Drawing.Point(276, 57)
+        Me.cb_uke_calendare.Name = "cb_uke_calendare"
+        Me.cb_uke_calendare.Size = New System.Drawing.Size(25, 23)
+        Me.cb_uke_calendare.TabIndex = 0
+        Me.cb_uke_calendare.TabStop = False
+        Me.cb_uke_calendare.Text = "▼"
+        Me.cb_uke_calendare.UseVisualStyleBackColor = True
+        '
+        'cb_uke_calendars
+        '
+        Me.cb_uke_calendars.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_uke_calendars.Font = New System.Drawing.Font("ＭＳ ゴシック", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_uke_calendars.Location = New System.Drawing.Point(118, 58)
+        Me.cb_uke_calendars.Name = "cb_uke_calendars"
+        Me.cb_uke_calendars.Size = New System.Drawing.Size(25, 23)
+        Me.cb_uke_calendars.TabIndex = 0
+        Me.cb_uke_calendars.TabStop = False
+        Me.cb_uke_calendars.Text = "▼"
+        Me.cb_uke_calendars.UseVisualStyleBackColor = True
+        '
+        'dtp_e
+        '
+        Me.dtp_e.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.日付数字
+        Me.dtp_e.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.dtp_e.Format = "yyyy/MM/dd"
+        Me.dtp_e.GetNonFormatText = ""
+        Me.dtp_e.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.dtp_e.Location = New System.Drawing.Point(183, 58)
+        Me.dtp_e.MaxLength = 10
+        Me.dtp_e.Name = "dtp_e"
+        Me.dtp_e.OriginalText = ""
+        Me.dtp_e.Size = New System.Drawing.Size(91, 23)
+        Me.dtp_e.TabIndex = 6
+        Me.dtp_e.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'dtp_s
+        '
+        Me.dtp_s.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.日付数字
+        Me.dtp_s.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.dtp_s.Format = "yyyy/MM/dd"
+        Me.dtp_s.GetNonFormatText = ""
+        Me.dtp_s.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.dtp_s.Location = New System.Drawing.Point(26, 58)
+        Me.dtp_s.MaxLength = 10
+        Me.dtp_s.Name = "dtp_s"
+        Me.dtp_s.OriginalText = ""
+        Me.dtp_s.Size = New System.Drawing.Size(91, 23)
+        Me.dtp_s.TabIndex = 5
+        Me.dtp_s.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'mtb_me
+        '
+        Me.mtb_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.半角数字
+        Me.mtb_me.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.mtb_me.Format = "00"
+        Me.mtb_me.GetNonFormatText = ""
+        Me.mtb_me.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.mtb_me.Location = New System.Drawing.Point(183, 26)
+        Me.mtb_me.MaxLength = 4
+        Me.mtb_me.Name = "mtb_me"
+        Me.mtb_me.OriginalText = ""
+        Me.mtb_me.Size = New System.Drawing.Size(26, 23)
+        Me.mtb_me.TabIndex = 3
+        Me.mtb_me.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'mtb_ms
+        '
+        Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.半角数字
+        Me.mtb_ms.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.mtb_ms.Format = "00"
+        Me.mtb_ms.GetNonFormatText = ""
+        Me.mtb_ms.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.mtb_ms.Location = New System.Drawing.Point(91, 26)
+        Me.mtb_ms.MaxLength = 4
+        Me.mtb_ms.Name = "mtb_ms"
+        Me.mtb_ms.OriginalText = ""
+        Me.mtb_ms.Size = New System.Drawing.Size(26, 23)
+        Me.mtb_ms.TabIndex = 2
+        Me.mtb_ms.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'mtb_y
+        '
+        Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.半角数字
+        Me.mtb_y.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.mtb_y.Format = "####"
+        Me.mtb_y.GetNonFormatText = ""
+        Me.mtb_y.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.mtb_y.Location = New System.Drawing.Point(26, 26)
+        Me.mtb_y.MaxLength = 4
+        Me.mtb_y.Name = "mtb_y"
+        Me.mtb_y.OriginalText = ""
+        Me.mtb_y.Size = New System.Drawing.Size(40, 23)
+        Me.mtb_y.TabIndex = 1
+        Me.mtb_y.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label5
+        '
+        Me.Label5.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label5.Location = New System.Drawing.Point(148, 60)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(30, 19)
+        Me.Label5.TabIndex = 11
+        Me.Label5.Text = "～"
+        Me.Label5.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        '
+        'Label4
+        '
+        Me.Label4.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label4.Location = New System.Drawing.Point(212, 28)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(19, 19)
+        Me.Label4.TabIndex = 8
+        Me.Label4.Text = "月"
+        Me.Label4.TextAlign = System.Drawing.ContentAlignment.BottomLeft
+        '
+        'Label3
+        '
+        Me.Label3.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label3.Location = New System.Drawing.Point(148, 28)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(30, 19)
+        Me.Label3.TabIndex = 6
+        Me.Label3.Text = "～"
+        Me.Label3.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        '
+        'Label2
+        '
+        Me.Label2.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label2.Location = New System.Drawing.Point(123, 28)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(19, 19)
+        Me.Label2.TabIndex = 5
+        Me.Label2.Text = "月"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.BottomLeft
+        '
+        'Label1
+        '
+        Me.Label1.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label1.Location = New System.Drawing.Point(69, 28)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(19, 19)
+        Me.Label1.TabIndex = 3
+        Me.Label1.Text = "年"
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.BottomLeft
+        '
+        'rb_dt2
+        '
+        Me.rb_dt2.AutoSize = True
+        Me.rb_dt2.Checked = True
+        Me.rb_dt2.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.rb_dt2.Location = New System.Drawing.Point(6, 63)
+        Me.rb_dt2.Name = "rb_dt2"
+        Me.rb_dt2.Size = New System.Drawing.Size(14, 13)
+        Me.rb_dt2.TabIndex = 4
+        Me.rb_dt2.TabStop = True
+        Me.rb_dt2.UseVisualStyleBackColor = True
+        '
+        'rb_dt1
+        '
+        Me.rb_dt1.AutoSize = True
+        Me.rb_dt1.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.rb_dt1.Location = New System.Drawing.Point(6, 31)
+        Me.rb_dt1.Name = "rb_dt1"
+        Me.rb_dt1.Size = New System.Drawing.Size(14, 13)
+        Me.rb_dt1.TabIndex = 0
+        Me.rb_dt1.UseVisualStyleBackColor = True
+        '
+        'fp_list
+        '
+        Me.fp_list.AccessibleDescription = "fp_list, Sheet1, Row 0, Column 0, "
+        Me.fp_list.AllowEditOverflow = True
+        Me.fp_list.BackColor = System.Drawing.Color.White
+        Me.fp_list.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.fp_list.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.fp_list.EditModePermanent = True
+        Me.fp_list.EditModeReplace = True
+        Me.fp_list.HorizontalScrollBarPolicy = FarPoint.Win.Spread.ScrollBarPolicy.AsNeeded
+        Me.fp_list.Location = New System.Drawing.Point(3, 212)
+        Me.fp_list.Name = "fp_list"
+        checkstyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+        checkstyle.CellType = CheckBoxCellType1
+        checkstyle.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        checkstyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
+        checkstyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        checkstyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        datestyleWithBackColor.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+        DateTimeCellType1.Calendar = CType(resources.GetObject("DateTimeCellType1.Calendar"), System.Globalization.Calendar)
+        DateTimeCellType1.CalendarSurroundingDaysColor = System.Drawing.SystemColors.GrayText
+        DateTimeCellType1.DateDefault = New Date(2010, 1, 22, 17, 22, 6, 0)
+        DateTimeCellType1.MaximumTime = System.TimeSpan.Parse("23:59:59.9999999")
+        DateTimeCellType1.TimeDefault = New Date(2010, 1, 22, 17, 22, 6, 0)
+        datestyleWithBackColor.CellType = DateTimeCellType1
+        datestyleWithBackColor.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        datestyleWithBackColor.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Left
+        datestyleWithBackColor.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        datestyleWithBackColor.VisualStyles = FarPoint.Win.VisualStyles.Off
+        ButtonCellType1.ButtonColor2 = System.Drawing.SystemColors.ButtonFace
+        ButtonCellType1.ShadowSize = 3
+        ButtonCellType1.Text = "▼"
+        buttonstyle.CellType = ButtonCellType1
+        buttonstyle.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        buttonstyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
+        buttonstyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        buttonstyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        centeralign.CellType = TextCellType1
+        centeralign.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        centeralign.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
+        centeralign.Locked = True
+        centeralign.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        centeralign.VisualStyles = FarPoint.Win.VisualStyles.Off
+        leftalign.CellType = TextCellType9
+        leftalign.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        leftalign.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Left
+        leftalign.Locked = True
+        leftalign.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        leftalign.VisualStyles = FarPoint.Win.VisualStyles.Off
+        rightalign.CellType = TextCellType10
+        rightalign.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        rightalign.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Right
+        rightalign.Locked = True
+        rightalign.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        rightalign.VisualStyles = FarPoint.Win.VisualStyles.Off
+        DateTimeCellType2.Calendar = CType(resources.GetObject("DateTimeCellType2.Calendar"), System.Globalization.Calendar)
+        DateTimeCellType2.CalendarSurroundingDaysColor = System.Drawing.SystemColors.GrayText
+        DateTimeCellType2.DateDefault = New Date(2010, 1, 22, 17, 25, 45, 0)
+        DateTimeCellType2.MaximumTime = System.TimeSpan.Parse("23:59:59.9999999")
+        DateTimeCellType2.TimeDefault = New Date(2010, 1, 22, 17, 25, 45, 0)
+        datestyle.CellType = DateTimeCellType2
+        datestyle.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        datestyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
+        datestyle.Locked = True
+        datestyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        datestyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        NumberCellType1.DecimalPlaces = 0
+        NumberCellType1.MaximumValue = 999999.0R
+        NumberCellType1.MinimumValue = -999999.0R
+        NumberCellType1.Separator = ","
+        NumberCellType1.ShowSeparator = True
+        numericstyle.CellType = NumberCellType1
+        numericstyle.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        numericstyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Right
+        numericstyle.Locked = True
+        numericstyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        numericstyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fp_list.NamedStyles.AddRange(New FarPoint.Win.Spread.NamedStyle() {checkstyle, datestyleWithBackColor, buttonstyle, centeralign, leftalign, rightalign, datestyle, numericstyle})
+        Me.fp_list.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.fp_list.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.fps_list})
+        Me.fp_list.Size = New System.Drawing.Size(1014, 408)
+        Me.fp_list.TabIndex = 4
+        Me.fp_list.VerticalScrollBarPolicy = FarPoint.Win.Spread.ScrollBarPolicy.AsNeeded
+        Me.fp_list.VisualStyles = FarPoint.Win.VisualStyles.Off
+        '
+        'fps_list
+        '
+        Me.fps_list.Reset()
+        Me.fps_list.SheetName = "Sheet1"
+        ' Formulas and custom names must be loaded with R1C1 reference style
+        Me.fps_list.ReferenceStyle = FarPoint.Win.Spread.Model.ReferenceStyle.R1C1
+        Me.fps_list.ColumnCount = 13
+        Me.fps_list.ColumnHeader.RowCount = 2
+        Me.fps_list.RowCount = 1
+        Me.fps_list.RowHeader.ColumnCount = 0
+        Me.fps_list.ActiveSkin = FarPoint.Win.Spread.DefaultSkins.Professional1
+        Me.fps_list.AllowNoteEdit = True
+        Me.fps_list.AlternatingRows.Get(0).BackColor = System.Drawing.Color.White
+        Me.fps_list.AlternatingRows.Get(1).BackColor = System.Drawing.Color.White
+        Me.fps_list.Cells.Get(0, 1).Value = "123456-12"
+        Me.fps_list.Cells.Get(0, 2).ParseFormatInfo = CType(cultureInfo1.NumberFormat.Clone(), System.Globalization.NumberFormatInfo)
+        CType(Me.fps_list.Cells.Get(0, 2).ParseFormatInfo, System.Globalization.NumberFormatInfo).NumberDecimalDigits = 0
+        Me.fps_list.Cells.Get(0, 2).ParseFormatString = "E"
+        Me.fps_list.Cells.Get(0, 2).Value = "123456789012345678901234567890"
+        Me.fps_list.Cells.Get(0, 3).Value = "12345678"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 0).RowSpan = 2
+        Me.fps_list.ColumnHeader.Cells.Get(0, 1).RowSpan = 2
+        Me.fps_list.ColumnHeader.Cells.Get(0, 1).Tag = "denno"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 1).Value = "受付番号"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 2).Value = "依頼主"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 3).Value = "県"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 4).ColumnSpan = 2
+        Me.fps_list.ColumnHeader.Cells.Get(0, 4).Value = "受付確認"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 6).ColumnSpan = 2
+        Me.fps_list.ColumnHeader.Cells.Get(0, 6).Value = "入金確認"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 8).RowSpan = 2
+        Me.fps_list.ColumnHeader.Cells.Get(0, 8).Value = "受付№"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 9).RowSpan = 2
+        Me.fps_list.ColumnHeader.Cells.Get(0, 9).Value = "受付日"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 10).RowSpan = 2
+        Me.fps_list.ColumnHeader.Cells.Get(0, 10).Value = "ソート№"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 11).RowSpan = 2
+        Me.fps_list.ColumnHeader.Cells.Get(0, 11).Value = "行番号"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 12).RowSpan = 2
+        Me.fps_list.ColumnHeader.Cells.Get(0, 12).Value = "UNION_NO"
+        Me.fps_list.ColumnHeader.Cells.Get(1, 2).Value = "届け先"
+        Me.fps_list.ColumnHeader.Cells.Get(1, 3).Value = "県"
+        Me.fps_list.ColumnHeader.Cells.Get(1, 4).ColumnSpan = 2
+        Me.fps_list.ColumnHeader.Cells.Get(1, 4).Value = "発送予定"
+        Me.fps_list.ColumnHeader.Cells.Get(1, 6).ColumnSpan = 2
+        Me.fps_list.ColumnHeader.Cells.Get(1, 6).Value = "発送完了"
+        Me.fps_list.ColumnHeader.Columns.Default.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.ColumnHeader.DefaultStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.fps_list.ColumnHeader.DefaultStyle.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.ColumnHeader.DefaultStyle.ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.DefaultStyle.Parent = "HeaderDefault"
+        Me.fps_list.ColumnHeader.DefaultStyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.ColumnHeader.Rows.Default.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.ColumnHeader.Rows.Get(0).Height = 22.0!
+        Me.fps_list.ColumnHeader.Rows.Get(1).Height = 22.0!
+        ButtonCellType2.ButtonColor2 = System.Drawing.SystemColors.ButtonFace
+        ButtonCellType2.ShadowSize = 3
+        ButtonCellType2.Text = "詳細"
+        Me.fps_list.Columns.Get(0).CellType = ButtonCellType2
+        Me.fps_list.Columns.Get(0).Width = 70.0!
+        Me.fps_list.Columns.Get(1).CellType = TextCellType2
+        Me.fps_list.Columns.Get(1).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.Columns.Get(1).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Left
+        Me.fps_list.Columns.Get(1).Locked = True
+        Me.fps_list.Columns.Get(1).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        Me.fps_list.Columns.Get(1).VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.Columns.Get(1).Width = 88.0!
+        Me.fps_list.Columns.Get(2).CellType = TextCellType3
+        Me.fps_list.Columns.Get(2).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.Columns.Get(2).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Left
+        Me.fps_list.Columns.Get(2).Label = "届け先"
+        Me.fps_list.Columns.Get(2).Locked = True
+        Me.fps_list.Columns.Get(2).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        Me.fps_list.Columns.Get(2).VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.Columns.Get(2).Width = 249.0!
+        Me.fps_list.Columns.Get(3).CellType = TextCellType4
+        Me.fps_list.Columns.Get(3).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.Columns.Get(3).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Left
+        Me.fps_list.Columns.Get(3).Label = "県"
+        Me.fps_list.Columns.Get(3).Locked = True
+        Me.fps_list.Columns.Get(3).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        Me.fps_list.Columns.Get(3).VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.Columns.Get(3).Width = 73.0!
+        Me.fps_list.Columns.Get(4).CellType = TextCellType5
+        Me.fps_list.Columns.Get(4).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
+        Me.fps_list.Columns.Get(4).Label = "発送予定"
+        Me.fps_list.Columns.Get(4).Locked = True
+        Me.fps_list.Columns.Get(4).Width = 40.0!
+        Me.fps_list.Columns.Get(5).CellType = TextCellType6
+        Me.fps_list.Columns.Get(5).Locked = True
+        Me.fps_list.Columns.Get(5).Width = 89.0!
+        Me.fps_list.Columns.Get(6).CellType = TextCellType7
+        Me.fps_list.Columns.Get(6).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
+        Me.fps_list.Columns.Get(6).Label = "発送完了"
+        Me.fps_list.Columns.Get(6).Locked = True
+        Me.fps_list.Columns.Get(6).Width = 40.0!
+        Me.fps_list.Columns.Get(7).CellType = TextCellType8
+        Me.fps_list.Columns.Get(7).Locked = True
+        Me.fps_list.Columns.Get(7).Width = 89.0!
+        Me.fps_list.Columns.Get(8).CellType = TextCellType11
+        Me.fps_list.Columns.Get(8).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.Columns.Get(8).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Left
+        Me.fps_list.Columns.Get(8).Locked = False
+        Me.fps_list.Columns.Get(8).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        Me.fps_list.Columns.Get(8).VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.Columns.Get(9).CellType = TextCellType12
+        Me.fps_list.Columns.Get(9).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.Columns.Get(9).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Left
+        Me.fps_list.Columns.Get(9).Locked = False
+        Me.fps_list.Columns.Get(9).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        Me.fps_list.Columns.Get(9).VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.Columns.Get(9).Width = 63.0!
+        Me.fps_list.Columns.Get(10).CellType = TextCellType13
+        Me.fps_list.Columns.Get(10).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.Columns.Get(10).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Left
+        Me.fps_list.Columns.Get(10).Locked = False
+        Me.fps_list.Columns.Get(10).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        Me.fps_list.Columns.Get(10).VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.Columns.Get(10).Width = 63.0!
+        Me.fps_list.Columns.Get(11).CellType = TextCellType14
+        Me.fps_list.Columns.Get(11).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.Columns.Get(11).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Left
+        Me.fps_list.Columns.Get(11).Locked = False
+        Me.fps_list.Columns.Get(11).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        Me.fps_list.Columns.Get(11).VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.Columns.Get(11).Width = 63.0!
+        Me.fps_list.DefaultStyle.BackColor = System.Drawing.Color.White
+        Me.fps_list.DefaultStyle.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.DefaultStyle.ForeColor = System.Drawing.Color.Black
+        Me.fps_list.DefaultStyle.Parent = "DataAreaDefault"
+        Me.fps_list.DefaultStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        Me.fps_list.FrozenColumnCount = 3
+        Me.fps_list.HorizontalGridLine = New FarPoint.Win.Spread.GridLine(FarPoint.Win.Spread.GridLineType.Flat, System.Drawing.Color.FromArgb(CType(CType(153, Byte), Integer), CType(CType(153, Byte), Integer), CType(CType(153, Byte), Integer)))
+        Me.fps_list.OperationMode = FarPoint.Win.Spread.OperationMode.RowMode
+        Me.fps_list.RowHeader.Columns.Default.Resizable = False
+        Me.fps_list.RowHeader.Columns.Default.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.RowHeader.DefaultStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.fps_list.RowHeader.DefaultStyle.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.RowHeader.DefaultStyle.ForeColor = System.Drawing.Color.White
+        Me.fps_list.RowHeader.DefaultStyle.Parent = "RowHeaderDefault"
+        Me.fps_list.RowHeader.DefaultStyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.RowHeader.Rows.Default.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.Rows.Default.Height = 26.0!
+        Me.fps_list.SheetCornerStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.fps_list.SheetCornerStyle.ForeColor = System.Drawing.Color.White
+        Me.fps_list.SheetCornerStyle.Parent = "CornerDefault"
+        Me.fps_list.SheetCornerStyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.ReferenceStyle = FarPoint.Win.Spread.Model.ReferenceStyle.A1
+        Me.fp_list.SetViewportLeftColumn(0, 0, 3)
+        Me.fp_list.SetActiveViewport(0, 0, -1)
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.cb_close)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel2.Font = New System.Drawing.Font("ＭＳ ゴシック", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Panel2.Location = New System.Drawing.Point(3, 3)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(1014, 53)
+        Me.Panel2.TabIndex = 3
+        '
+        'cb_close
+        '
+        Me.cb_close.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_close.Dock = System.Windows.Forms.DockStyle.Left
+        Me.cb_close.Location = New System.Drawing.Point(0, 0)
+        Me.cb_close.Name = "cb_close"
+        Me.cb_close.Size = New System.Drawing.Size(125, 53)
+        Me.cb_close.TabIndex = 1
+        Me.cb_close.Text = "閉じる"
+        Me.cb_close.UseVisualStyleBackColor = True
+        '
+        'cmsjikan
+        '
+        Me.cmsjikan.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cmsjikan.Name = "cmsjikan"
+        Me.cmsjikan.Size = New System.Drawing.Size(61, 4)
+        '
+        'Frm_MailSyokai
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1020, 623)
+        Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.KeyPreview = True
+        Me.Margin = New System.Windows.Forms.Padding(4)
+        Me.Name = "Frm_MailSyokai"
+        Me.Text = "メール状況照会"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel1.PerformLayout()
+        Me.pnl_joken.ResumeLayout(False)
+        Me.pnl_joken.PerformLayout()
+        Me.gb_custkbn.ResumeLayout(False)
+        Me.gb_hiduke.ResumeLayout(False)
+        Me.gb_hiduke.PerformLayout()
+        CType(Me.fp_list, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.fps_list, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel2.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents cb_close As System.Windows.Forms.Button
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents fp_list As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents fps_list As FarPoint.Win.Spread.SheetView
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents cb_search As System.Windows.Forms.Button
+    Friend WithEvents cmb_syobun As System.Windows.Forms.ComboBox
+    Friend WithEvents cmb_syohin As System.Windows.Forms.ComboBox
+    Friend WithEvents rb_syobun As System.Windows.Forms.RadioButton
+    Friend WithEvents rb_syohin As System.Windows.Forms.RadioButton
+    Friend WithEvents pnl_joken As System.Windows.Forms.Panel
+    Friend WithEvents txt_no1 As ExTextBoxs.ExTextBox
+    Friend WithEvents txt_no2 As ExTextBoxs.ExTextBox
+    Friend WithEvents cb_manual_clae As System.Windows.Forms.Button
+    Friend WithEvents rb9 As System.Windows.Forms.RadioButton
+    Friend WithEvents dtp_hidukee As ExTextBoxs.ExTextBox
+    Friend WithEvents cb_manual_cals As System.Windows.Forms.Button
+    Friend WithEvents lbl_kara As System.Windows.Forms.Label
+    Friend WithEvents dtp_hidukes As ExTextBoxs.ExTextBox
+    Friend WithEvents rb8 As System.Windows.Forms.RadioButton
+    Friend WithEvents rb7 As System.Windows.Forms.RadioButton
+    Friend WithEvents rb4 As System.Windows.Forms.RadioButton
+    Friend WithEvents rb3 As System.Windows.Forms.RadioButton
+    Friend WithEvents rb6 As System.Windows.Forms.RadioButton
+    Friend WithEvents rb2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rb1 As System.Windows.Forms.RadioButton
+    Friend WithEvents rb5 As System.Windows.Forms.RadioButton
+    Friend WithEvents cbo_dentype As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo_tekiyo As System.Windows.Forms.ComboBox
+    Friend WithEvents txt_sitei As ExTextBoxs.ExTextBox
+    Friend WithEvents gb_custkbn As System.Windows.Forms.GroupBox
+    Friend WithEvents rb_seikyu As System.Windows.Forms.RadioButton
+    Friend WithEvents rb_todoke As System.Windows.Forms.RadioButton
+    Friend WithEvents rb_irai As System.Windows.Forms.RadioButton
+    Friend WithEvents rb_all As System.Windows.Forms.RadioButton
+    Friend WithEvents gb_hiduke As System.Windows.Forms.GroupBox
+    Friend WithEvents cb_uke_calendare As System.Windows.Forms.Button
+    Friend WithEvents cb_uke_calendars As System.Windows.Forms.Button
+    Friend WithEvents dtp_e As ExTextBoxs.ExTextBox
+    Friend WithEvents dtp_s As ExTextBoxs.ExTextBox
+    Friend WithEvents mtb_me As ExTextBoxs.ExTextBox
+    Friend WithEvents mtb_ms As ExTextBoxs.ExTextBox
+    Friend WithEvents mtb_y As ExTextBoxs.ExTextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents rb_dt2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rb_dt1 As System.Windows.Forms.RadioButton
+    Friend WithEvents rb10 As System.Windows.Forms.RadioButton
+    Friend WithEvents cmsjikan As System.Windows.Forms.ContextMenuStrip
+End Class

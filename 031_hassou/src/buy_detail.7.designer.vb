@@ -1,0 +1,4 @@
+Partial Class buy_detail
+    Inherits GrapeCity.Win.MultiRow.Template
+
+End Class

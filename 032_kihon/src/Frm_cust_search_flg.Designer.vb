@@ -1,0 +1,562 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Frm_cust_search_flg
+    Inherits System.Windows.Forms.Form
+
+    'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows フォーム デザイナーで必要です。
+    Private components As System.ComponentModel.IContainer
+
+    'メモ: 以下のプロシージャは Windows フォーム デザイナーで必要です。
+    'Windows フォーム デザイナーを使用して変更できます。  
+    'コード エディターを使って変更しないでください。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim CheckBoxCellType1 As FarPoint.Win.Spread.CellType.CheckBoxCellType = New FarPoint.Win.Spread.CellType.CheckBoxCellType()
+        Dim TextCellType1 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType2 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType3 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim MaskCellType1 As FarPoint.Win.Spread.CellType.MaskCellType = New FarPoint.Win.Spread.CellType.MaskCellType()
+        Dim TextCellType4 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType5 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType6 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType7 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType8 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim CheckBoxCellType2 As FarPoint.Win.Spread.CellType.CheckBoxCellType = New FarPoint.Win.Spread.CellType.CheckBoxCellType()
+        Dim CheckBoxCellType3 As FarPoint.Win.Spread.CellType.CheckBoxCellType = New FarPoint.Win.Spread.CellType.CheckBoxCellType()
+        Dim CheckBoxCellType4 As FarPoint.Win.Spread.CellType.CheckBoxCellType = New FarPoint.Win.Spread.CellType.CheckBoxCellType()
+        Dim TextCellType9 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType10 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim NumberCellType1 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        Dim SpreadResizePolicy1 As cmn.SpreadResizePolicy = New cmn.SpreadResizePolicy()
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.fp_list = New FarPoint.Win.Spread.FpSpread()
+        Me.fps_list = New FarPoint.Win.Spread.SheetView()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.cb_search = New System.Windows.Forms.Button()
+        Me.chk_taisyogai = New System.Windows.Forms.CheckBox()
+        Me.cb_off = New System.Windows.Forms.Button()
+        Me.cb_on = New System.Windows.Forms.Button()
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.lbl_kensu = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.cb_close = New System.Windows.Forms.Button()
+        Me.cb_update = New System.Windows.Forms.Button()
+        Me.GcResize1 = New GrapeCity.Win.Components.GcResize(Me.components)
+        Me.TableLayoutPanel1.SuspendLayout()
+        CType(Me.fp_list, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.fps_list, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel1.SuspendLayout()
+        Me.Panel3.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        CType(Me.GcResize1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.ColumnCount = 1
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.fp_list, 0, 2)
+        Me.TableLayoutPanel1.Controls.Add(Me.Panel1, 0, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.Panel3, 0, 3)
+        Me.TableLayoutPanel1.Controls.Add(Me.Panel2, 0, 0)
+        Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(0, 0)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.TableLayoutPanel1.RowCount = 4
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 61.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 86.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 30.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(1008, 729)
+        Me.TableLayoutPanel1.TabIndex = 0
+        '
+        'fp_list
+        '
+        Me.fp_list.AccessibleDescription = "fp_list, Sheet1, Row 0, Column 0, "
+        Me.fp_list.BackColor = System.Drawing.SystemColors.Control
+        Me.fp_list.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.fp_list.EditModePermanent = True
+        Me.fp_list.EditModeReplace = True
+        Me.fp_list.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fp_list.HorizontalScrollBarPolicy = FarPoint.Win.Spread.ScrollBarPolicy.AsNeeded
+        Me.fp_list.Location = New System.Drawing.Point(3, 150)
+        Me.fp_list.Name = "fp_list"
+        Me.fp_list.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.fp_list.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.fps_list})
+        Me.fp_list.Size = New System.Drawing.Size(1002, 546)
+        Me.fp_list.TabIndex = 2
+        Me.fp_list.VerticalScrollBarPolicy = FarPoint.Win.Spread.ScrollBarPolicy.AsNeeded
+        Me.fp_list.VisualStyles = FarPoint.Win.VisualStyles.Off
+        '
+        'fps_list
+        '
+        Me.fps_list.Reset()
+        Me.fps_list.SheetName = "Sheet1"
+        'Formulas and custom names must be in R1C1 format when creating a spreadsheet.
+        Me.fps_list.ReferenceStyle = FarPoint.Win.Spread.Model.ReferenceStyle.R1C1
+        Me.fps_list.ColumnCount = 18
+        Me.fps_list.RowCount = 1
+        Me.fps_list.RowHeader.ColumnCount = 0
+        Me.fps_list.ActiveSkin = FarPoint.Win.Spread.DefaultSkins.Professional1
+        Me.fps_list.AlternatingRows.Get(0).BackColor = System.Drawing.Color.Lavender
+        Me.fps_list.AlternatingRows.Get(1).BackColor = System.Drawing.Color.WhiteSmoke
+        CType(Me.fps_list.ColumnFooter.Columns.Default, FarPoint.Win.Spread.Column).VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.ColumnFooter.DefaultStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.fps_list.ColumnFooter.DefaultStyle.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.ColumnFooter.DefaultStyle.ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnFooter.DefaultStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.ColumnFooter.DefaultStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.ColumnFooter.DefaultStyle.Parent = "HeaderDefault"
+        Me.fps_list.ColumnFooter.DefaultStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.ColumnFooter.DefaultStyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        CType(Me.fps_list.ColumnFooter.Rows.Default, FarPoint.Win.Spread.Row).VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.ColumnFooterSheetCornerStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.fps_list.ColumnFooterSheetCornerStyle.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.ColumnFooterSheetCornerStyle.ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnFooterSheetCornerStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.ColumnFooterSheetCornerStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.ColumnFooterSheetCornerStyle.Parent = "HeaderDefault"
+        Me.fps_list.ColumnFooterSheetCornerStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.ColumnFooterSheetCornerStyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.ColumnHeader.Cells.Get(0, 0).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.ColumnHeader.Cells.Get(0, 0).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 0).Value = "対象外"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 1).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.ColumnHeader.Cells.Get(0, 1).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 1).Value = "お客様名"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 2).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.ColumnHeader.Cells.Get(0, 2).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 2).Value = "様方/会社名"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 3).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.ColumnHeader.Cells.Get(0, 3).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 3).Value = "ｶﾅ"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 4).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.ColumnHeader.Cells.Get(0, 4).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 4).Value = "郵便番号"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 5).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.ColumnHeader.Cells.Get(0, 5).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 5).Value = "県"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 6).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.ColumnHeader.Cells.Get(0, 6).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 6).Value = "住所1"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 7).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.ColumnHeader.Cells.Get(0, 7).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 7).Value = "住所2"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 8).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.ColumnHeader.Cells.Get(0, 8).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 8).Value = "電話番号"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 9).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.ColumnHeader.Cells.Get(0, 9).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 9).Value = "FAX番号"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 10).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.ColumnHeader.Cells.Get(0, 10).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 10).Value = "依頼主"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 11).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.ColumnHeader.Cells.Get(0, 11).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 11).Value = "届け先"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 12).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.ColumnHeader.Cells.Get(0, 12).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 12).Value = "請求先"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 13).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 13).Value = "お客様分類1"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 14).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.ColumnHeader.Cells.Get(0, 14).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 14).Value = "メモ"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 15).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.ColumnHeader.Cells.Get(0, 15).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 15).Value = "お客様番号"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 16).Value = "DBコード"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 17).Value = "更新FLG"
+        CType(Me.fps_list.ColumnHeader.Columns.Default, FarPoint.Win.Spread.Column).VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.ColumnHeader.DefaultStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.fps_list.ColumnHeader.DefaultStyle.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.ColumnHeader.DefaultStyle.ForeColor = System.Drawing.Color.WhiteSmoke
+        Me.fps_list.ColumnHeader.DefaultStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.ColumnHeader.DefaultStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.ColumnHeader.DefaultStyle.Parent = "HeaderDefault"
+        Me.fps_list.ColumnHeader.DefaultStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.ColumnHeader.DefaultStyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        CType(Me.fps_list.ColumnHeader.Rows.Default, FarPoint.Win.Spread.Row).VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.ColumnHeader.Rows.Get(0).Height = 26.0!
+        Me.fps_list.Columns.Get(0).AllowAutoSort = True
+        Me.fps_list.Columns.Get(0).BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.fps_list.Columns.Get(0).CellType = CheckBoxCellType1
+        Me.fps_list.Columns.Get(0).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
+        Me.fps_list.Columns.Get(0).Label = "対象外"
+        Me.fps_list.Columns.Get(0).Locked = False
+        Me.fps_list.Columns.Get(0).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        Me.fps_list.Columns.Get(0).Width = 78.0!
+        Me.fps_list.Columns.Get(1).AllowAutoSort = True
+        TextCellType1.AllowEditorVerticalAlign = True
+        TextCellType1.CharacterSet = FarPoint.Win.Spread.CellType.CharacterSet.AllIME
+        TextCellType1.MaxLength = 50
+        Me.fps_list.Columns.Get(1).CellType = TextCellType1
+        Me.fps_list.Columns.Get(1).Label = "お客様名"
+        Me.fps_list.Columns.Get(1).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        Me.fps_list.Columns.Get(1).Width = 170.0!
+        Me.fps_list.Columns.Get(2).AllowAutoSort = True
+        TextCellType2.AllowEditorVerticalAlign = True
+        TextCellType2.CharacterSet = FarPoint.Win.Spread.CellType.CharacterSet.AllIME
+        TextCellType2.MaxLength = 50
+        Me.fps_list.Columns.Get(2).CellType = TextCellType2
+        Me.fps_list.Columns.Get(2).Label = "様方/会社名"
+        Me.fps_list.Columns.Get(2).Width = 170.0!
+        Me.fps_list.Columns.Get(3).AllowAutoSort = True
+        TextCellType3.AllowEditorVerticalAlign = True
+        TextCellType3.CharacterSet = FarPoint.Win.Spread.CellType.CharacterSet.AllIME
+        TextCellType3.MaxLength = 30
+        Me.fps_list.Columns.Get(3).CellType = TextCellType3
+        Me.fps_list.Columns.Get(3).Label = "ｶﾅ"
+        Me.fps_list.Columns.Get(3).Width = 130.0!
+        Me.fps_list.Columns.Get(4).AllowAutoSort = True
+        MaskCellType1.AllowEditorVerticalAlign = True
+        MaskCellType1.Mask = "###-####"
+        MaskCellType1.StringTrim = System.Drawing.StringTrimming.Word
+        Me.fps_list.Columns.Get(4).CellType = MaskCellType1
+        Me.fps_list.Columns.Get(4).Label = "郵便番号"
+        Me.fps_list.Columns.Get(4).Width = 95.0!
+        Me.fps_list.Columns.Get(5).AllowAutoSort = True
+        TextCellType4.AllowEditorVerticalAlign = True
+        TextCellType4.CharacterSet = FarPoint.Win.Spread.CellType.CharacterSet.AllIME
+        TextCellType4.MaxLength = 50
+        Me.fps_list.Columns.Get(5).CellType = TextCellType4
+        Me.fps_list.Columns.Get(5).Label = "県"
+        Me.fps_list.Columns.Get(5).Width = 73.0!
+        Me.fps_list.Columns.Get(6).AllowAutoSort = True
+        TextCellType5.AllowEditorVerticalAlign = True
+        TextCellType5.CharacterSet = FarPoint.Win.Spread.CellType.CharacterSet.AllIME
+        TextCellType5.MaxLength = 50
+        Me.fps_list.Columns.Get(6).CellType = TextCellType5
+        Me.fps_list.Columns.Get(6).Label = "住所1"
+        Me.fps_list.Columns.Get(6).Width = 180.0!
+        Me.fps_list.Columns.Get(7).AllowAutoSort = True
+        TextCellType6.AllowEditorVerticalAlign = True
+        TextCellType6.CharacterSet = FarPoint.Win.Spread.CellType.CharacterSet.AllIME
+        TextCellType6.MaxLength = 50
+        Me.fps_list.Columns.Get(7).CellType = TextCellType6
+        Me.fps_list.Columns.Get(7).Label = "住所2"
+        Me.fps_list.Columns.Get(7).Width = 180.0!
+        Me.fps_list.Columns.Get(8).AllowAutoSort = True
+        TextCellType7.AllowEditorVerticalAlign = True
+        TextCellType7.CharacterSet = FarPoint.Win.Spread.CellType.CharacterSet.AllIME
+        TextCellType7.MaxLength = 15
+        Me.fps_list.Columns.Get(8).CellType = TextCellType7
+        Me.fps_list.Columns.Get(8).Label = "電話番号"
+        Me.fps_list.Columns.Get(8).Width = 113.0!
+        Me.fps_list.Columns.Get(9).AllowAutoSort = True
+        TextCellType8.AllowEditorVerticalAlign = True
+        TextCellType8.CharacterSet = FarPoint.Win.Spread.CellType.CharacterSet.AllIME
+        TextCellType8.MaxLength = 15
+        Me.fps_list.Columns.Get(9).CellType = TextCellType8
+        Me.fps_list.Columns.Get(9).Label = "FAX番号"
+        Me.fps_list.Columns.Get(9).Width = 113.0!
+        Me.fps_list.Columns.Get(10).AllowAutoSort = True
+        Me.fps_list.Columns.Get(10).CellType = CheckBoxCellType2
+        Me.fps_list.Columns.Get(10).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
+        Me.fps_list.Columns.Get(10).Label = "依頼主"
+        Me.fps_list.Columns.Get(10).Width = 77.0!
+        Me.fps_list.Columns.Get(11).AllowAutoSort = True
+        Me.fps_list.Columns.Get(11).CellType = CheckBoxCellType3
+        Me.fps_list.Columns.Get(11).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
+        Me.fps_list.Columns.Get(11).Label = "届け先"
+        Me.fps_list.Columns.Get(11).Width = 77.0!
+        Me.fps_list.Columns.Get(12).AllowAutoSort = True
+        Me.fps_list.Columns.Get(12).CellType = CheckBoxCellType4
+        Me.fps_list.Columns.Get(12).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
+        Me.fps_list.Columns.Get(12).Label = "請求先"
+        Me.fps_list.Columns.Get(12).Width = 77.0!
+        Me.fps_list.Columns.Get(13).AllowAutoSort = True
+        Me.fps_list.Columns.Get(13).Label = "お客様分類1"
+        Me.fps_list.Columns.Get(13).Width = 201.0!
+        Me.fps_list.Columns.Get(14).AllowAutoSort = True
+        TextCellType9.AllowEditorVerticalAlign = True
+        TextCellType9.CharacterSet = FarPoint.Win.Spread.CellType.CharacterSet.AllIME
+        TextCellType9.MaxLength = 200
+        Me.fps_list.Columns.Get(14).CellType = TextCellType9
+        Me.fps_list.Columns.Get(14).Label = "メモ"
+        Me.fps_list.Columns.Get(14).Width = 409.0!
+        Me.fps_list.Columns.Get(15).AllowAutoSort = True
+        TextCellType10.AllowEditorVerticalAlign = True
+        Me.fps_list.Columns.Get(15).CellType = TextCellType10
+        Me.fps_list.Columns.Get(15).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Right
+        Me.fps_list.Columns.Get(15).Label = "お客様番号"
+        Me.fps_list.Columns.Get(15).Locked = False
+        Me.fps_list.Columns.Get(15).Width = 111.0!
+        NumberCellType1.AllowEditorVerticalAlign = True
+        NumberCellType1.DecimalPlaces = 0
+        NumberCellType1.MaximumValue = 9999999.0R
+        NumberCellType1.MinimumValue = 0.0R
+        Me.fps_list.Columns.Get(16).CellType = NumberCellType1
+        Me.fps_list.Columns.Get(16).Label = "DBコード"
+        Me.fps_list.Columns.Get(16).Width = 82.0!
+        Me.fps_list.Columns.Get(17).Label = "更新FLG"
+        Me.fps_list.Columns.Get(17).Width = 74.0!
+        Me.fps_list.DefaultStyle.BackColor = System.Drawing.Color.White
+        Me.fps_list.DefaultStyle.ForeColor = System.Drawing.Color.Black
+        Me.fps_list.DefaultStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.DefaultStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.DefaultStyle.Parent = "DataAreaDefault"
+        Me.fps_list.DefaultStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        Me.fps_list.FilterBar.DefaultStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.fps_list.FilterBar.DefaultStyle.ForeColor = System.Drawing.Color.White
+        Me.fps_list.FilterBar.DefaultStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.FilterBar.DefaultStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.FilterBar.DefaultStyle.Parent = "FilterBarDefault"
+        Me.fps_list.FilterBar.DefaultStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.FilterBar.DefaultStyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.FilterBarHeaderStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.fps_list.FilterBarHeaderStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.FilterBarHeaderStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.FilterBarHeaderStyle.Parent = "RowHeaderDefault"
+        Me.fps_list.FilterBarHeaderStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.FilterBarHeaderStyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.LockForeColor = System.Drawing.Color.Black
+        Me.fps_list.OperationMode = FarPoint.Win.Spread.OperationMode.RowMode
+        CType(Me.fps_list.RowHeader.Columns.Default, FarPoint.Win.Spread.Column).Resizable = False
+        CType(Me.fps_list.RowHeader.Columns.Default, FarPoint.Win.Spread.Column).VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.RowHeader.DefaultStyle.BackColor = System.Drawing.Color.MidnightBlue
+        Me.fps_list.RowHeader.DefaultStyle.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.RowHeader.DefaultStyle.ForeColor = System.Drawing.Color.White
+        Me.fps_list.RowHeader.DefaultStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.RowHeader.DefaultStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.RowHeader.DefaultStyle.Parent = "RowHeaderDefault"
+        Me.fps_list.RowHeader.DefaultStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.RowHeader.DefaultStyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        CType(Me.fps_list.RowHeader.Rows.Default, FarPoint.Win.Spread.Row).VisualStyles = FarPoint.Win.VisualStyles.Off
+        CType(Me.fps_list.Rows.Default, FarPoint.Win.Spread.Row).Height = 26.0!
+        Me.fps_list.SheetCornerStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.fps_list.SheetCornerStyle.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.SheetCornerStyle.ForeColor = System.Drawing.Color.White
+        Me.fps_list.SheetCornerStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.SheetCornerStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.SheetCornerStyle.Parent = "CornerDefault"
+        Me.fps_list.SheetCornerStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.SheetCornerStyle.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.fps_list.ReferenceStyle = FarPoint.Win.Spread.Model.ReferenceStyle.A1
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.Label4)
+        Me.Panel1.Controls.Add(Me.Label3)
+        Me.Panel1.Controls.Add(Me.Label2)
+        Me.Panel1.Controls.Add(Me.cb_search)
+        Me.Panel1.Controls.Add(Me.chk_taisyogai)
+        Me.Panel1.Controls.Add(Me.cb_off)
+        Me.Panel1.Controls.Add(Me.cb_on)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel1.Location = New System.Drawing.Point(3, 64)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(1002, 80)
+        Me.Panel1.TabIndex = 0
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label4.ForeColor = System.Drawing.Color.Red
+        Me.Label4.Location = New System.Drawing.Point(424, 48)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(357, 13)
+        Me.Label4.TabIndex = 6
+        Me.Label4.Text = "　購入商品名簿印刷のお客様検索には表示されません。"
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label3.ForeColor = System.Drawing.Color.Red
+        Me.Label3.Location = New System.Drawing.Point(424, 31)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(581, 13)
+        Me.Label3.TabIndex = 5
+        Me.Label3.Text = "　請求先検索、注文書一括印刷、はがき・ラベル印刷、郵便取扱票印刷、お客様名簿印刷、"
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label2.ForeColor = System.Drawing.Color.Red
+        Me.Label2.Location = New System.Drawing.Point(424, 14)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(525, 13)
+        Me.Label2.TabIndex = 4
+        Me.Label2.Text = "※検索対象外に設定したお客様は、お客様登録、注文受付登録のお客様検索および"
+        '
+        'cb_search
+        '
+        Me.cb_search.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_search.Font = New System.Drawing.Font("MS UI Gothic", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_search.Location = New System.Drawing.Point(268, 10)
+        Me.cb_search.Margin = New System.Windows.Forms.Padding(4)
+        Me.cb_search.Name = "cb_search"
+        Me.cb_search.Size = New System.Drawing.Size(138, 37)
+        Me.cb_search.TabIndex = 1
+        Me.cb_search.TabStop = False
+        Me.cb_search.Text = "条件絞込み"
+        Me.cb_search.UseVisualStyleBackColor = True
+        '
+        'chk_taisyogai
+        '
+        Me.chk_taisyogai.AutoSize = True
+        Me.chk_taisyogai.Location = New System.Drawing.Point(9, 20)
+        Me.chk_taisyogai.Name = "chk_taisyogai"
+        Me.chk_taisyogai.Size = New System.Drawing.Size(251, 20)
+        Me.chk_taisyogai.TabIndex = 0
+        Me.chk_taisyogai.Text = "検索対象外のお客様を検索する"
+        Me.chk_taisyogai.UseVisualStyleBackColor = True
+        '
+        'cb_off
+        '
+        Me.cb_off.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_off.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_off.Location = New System.Drawing.Point(64, 52)
+        Me.cb_off.Name = "cb_off"
+        Me.cb_off.Size = New System.Drawing.Size(65, 28)
+        Me.cb_off.TabIndex = 3
+        Me.cb_off.TabStop = False
+        Me.cb_off.Text = "全てOFF"
+        Me.cb_off.UseVisualStyleBackColor = True
+        '
+        'cb_on
+        '
+        Me.cb_on.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_on.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_on.Location = New System.Drawing.Point(0, 52)
+        Me.cb_on.Name = "cb_on"
+        Me.cb_on.Size = New System.Drawing.Size(65, 28)
+        Me.cb_on.TabIndex = 2
+        Me.cb_on.TabStop = False
+        Me.cb_on.Text = "全てON"
+        Me.cb_on.UseVisualStyleBackColor = True
+        '
+        'Panel3
+        '
+        Me.Panel3.Controls.Add(Me.lbl_kensu)
+        Me.Panel3.Controls.Add(Me.Label1)
+        Me.Panel3.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel3.Location = New System.Drawing.Point(3, 702)
+        Me.Panel3.Name = "Panel3"
+        Me.Panel3.Size = New System.Drawing.Size(1002, 24)
+        Me.Panel3.TabIndex = 3
+        '
+        'lbl_kensu
+        '
+        Me.lbl_kensu.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.lbl_kensu.Location = New System.Drawing.Point(84, 1)
+        Me.lbl_kensu.Name = "lbl_kensu"
+        Me.lbl_kensu.Size = New System.Drawing.Size(176, 24)
+        Me.lbl_kensu.TabIndex = 3
+        Me.lbl_kensu.Text = "0/0"
+        Me.lbl_kensu.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label1
+        '
+        Me.Label1.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label1.Location = New System.Drawing.Point(1, 1)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(85, 24)
+        Me.Label1.TabIndex = 2
+        Me.Label1.Text = "選択件数:"
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.cb_close)
+        Me.Panel2.Controls.Add(Me.cb_update)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel2.Location = New System.Drawing.Point(3, 3)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(1002, 55)
+        Me.Panel2.TabIndex = 1
+        '
+        'cb_close
+        '
+        Me.cb_close.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_close.Dock = System.Windows.Forms.DockStyle.Left
+        Me.cb_close.Font = New System.Drawing.Font("ＭＳ ゴシック", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_close.Location = New System.Drawing.Point(125, 0)
+        Me.cb_close.Margin = New System.Windows.Forms.Padding(5)
+        Me.cb_close.Name = "cb_close"
+        Me.cb_close.Size = New System.Drawing.Size(125, 55)
+        Me.cb_close.TabIndex = 2
+        Me.cb_close.TabStop = False
+        Me.cb_close.Text = "戻る"
+        Me.cb_close.UseVisualStyleBackColor = True
+        '
+        'cb_update
+        '
+        Me.cb_update.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_update.Dock = System.Windows.Forms.DockStyle.Left
+        Me.cb_update.Font = New System.Drawing.Font("ＭＳ ゴシック", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_update.Location = New System.Drawing.Point(0, 0)
+        Me.cb_update.Margin = New System.Windows.Forms.Padding(5)
+        Me.cb_update.Name = "cb_update"
+        Me.cb_update.Size = New System.Drawing.Size(125, 55)
+        Me.cb_update.TabIndex = 1
+        Me.cb_update.TabStop = False
+        Me.cb_update.Text = "保存(&S)"
+        Me.cb_update.UseVisualStyleBackColor = True
+        '
+        'GcResize1
+        '
+        Me.GcResize1.ResizePolicies.Add(SpreadResizePolicy1)
+        Me.GcResize1.Target = Me
+        '
+        'Frm_cust_search_flg
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.ClientSize = New System.Drawing.Size(1008, 729)
+        Me.ControlBox = False
+        Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.KeyPreview = True
+        Me.Margin = New System.Windows.Forms.Padding(4)
+        Me.Name = "Frm_cust_search_flg"
+        Me.Text = "お客様検索対象外設定"
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        CType(Me.fp_list, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.fps_list, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel1.PerformLayout()
+        Me.Panel3.ResumeLayout(False)
+        Me.Panel2.ResumeLayout(False)
+        CType(Me.GcResize1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents TableLayoutPanel1 As TableLayoutPanel
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents fp_list As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents fps_list As FarPoint.Win.Spread.SheetView
+    Friend WithEvents cb_close As Button
+    Friend WithEvents cb_update As Button
+    Friend WithEvents chk_taisyogai As CheckBox
+    Friend WithEvents cb_off As Button
+    Friend WithEvents cb_on As Button
+    Friend WithEvents cb_search As Button
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents lbl_kensu As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents GcResize1 As GrapeCity.Win.Components.GcResize
+End Class

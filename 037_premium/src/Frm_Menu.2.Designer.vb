@@ -1,0 +1,51 @@
+Partial Class Frm_Menu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cbo_company As System.Windows.Forms.ComboBox
+    Friend WithEvents cms_kakutyo As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 予約機能ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 予約入力ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 初期設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents メール送信ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents メール送信ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 発送予定連絡ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 発送完了連絡ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 入金確認連絡ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents お知らせ連絡ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 予定管理ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 出荷予定計画ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents メール送信設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents メール送信設定ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 受付確認設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 発送予定設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 発送完了設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 入金確認設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents お知らせ連絡設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GcTabControl1 As GrapeCity.Win.Containers.GcTabControl
+    Friend WithEvents tp_hassou_v3 As GrapeCity.Win.Containers.GcTabPage
+    Friend WithEvents tp_seikyu As GrapeCity.Win.Containers.GcTabPage
+    Friend WithEvents tp_syukei As GrapeCity.Win.Containers.GcTabPage
+    Friend WithEvents tp_season As GrapeCity.Win.Containers.GcTabPage
+    Friend WithEvents cb_denprint_v3 As GrapeCity.Win.Buttons.GcShapeButton
+    Friend WithEvents cb_re_denprint_v3 As GrapeCity.Win.Buttons.GcShapeButton
+    Friend WithEvents tp_kihon As GrapeCity.Win.Containers.GcTabPage
+    Friend WithEvents tp_syoki As GrapeCity.Win.Containers.GcTabPage
+    Friend WithEvents tp_hassou As GrapeCity.Win.Containers.GcTabPage
+    Friend WithEvents cb_repeater As GrapeCity.Win.Buttons.GcShapeButton
+    Friend WithEvents cb_tyumon_new As GrapeCity.Win.Buttons.GcShapeButton
+    Friend WithEvents cb_tyumon_modify As GrapeCity.Win.Buttons.GcShapeButton
+    Friend WithEvents cb_denprint As GrapeCity.Win.Buttons.GcShapeButton
+    Friend WithEvents cb_hasouyotei_list As GrapeCity.Win.Buttons.GcShapeButton
+    Friend WithEvents cb_toiawase As GrapeCity.Win.Buttons.GcShapeButton
+    Friend WithEvents cb_koguti_print As GrapeCity.Win.Buttons.GcShapeButton
+    Friend WithEvents cb_re_denprint As GrapeCity.Win.Buttons.GcShapeButton
+    Friend WithEvents cb_seikyusyo As GrapeCity.Win.Buttons.GcShapeButton
+    Friend WithEvents cb_seikyu_itiran As GrapeCity.Win.Buttons.GcShapeButton
+    Friend WithEvents cb_seikyubi As GrapeCity.Win.Buttons.GcShapeButton
+    Friend WithEvents cb_nyukin As GrapeCity.Win.Buttons.GcShapeButton
+End Class

@@ -1,0 +1,49 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Cpt_label_print
+    Inherits System.ComponentModel.Component
+
+    'Component はコンポーネント コンストラクターをオーバーライドして、コンポーネントの一覧をクリーンアップするために dispose を実行します。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Public Sub New(ByVal container As System.ComponentModel.IContainer)
+        MyClass.New()
+
+        'Windows.Forms クラス コンポーネント デザイナーでサポートされているために必要です
+        If (container IsNot Nothing) Then
+            container.Add(Me)
+        End If
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Public Sub New()
+
+        'Windows.Forms クラス コンポーネント デザイナーでサポートされているために必要です
+        InitializeComponent()
+
+    End Sub
+
+    'コンポーネントは、コンポーネントの一覧をクリーンアップする dispose をオーバーライドします。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows.Forms コンポーネント デザイナーで必要です
+    Private components As System.ComponentModel.IContainer
+
+    'メモ: 以下のプロシージャは Windows.Forms コンポーネント デザイナーで必要です。
+    'Windows.Forms コンポーネント デザイナーを使ってコピーできます。
+    'コード エディターを使って変更しないでください。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.pd = New System.Drawing.Printing.PrintDocument()
+    End Sub
+
+    Public WithEvents pd As System.Drawing.Printing.PrintDocument
+
+End Class

@@ -1,0 +1,898 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Frm_search_seikyu
+    Inherits System.Windows.Forms.Form
+
+    'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows フォーム デザイナーで必要です。
+    Private components As System.ComponentModel.IContainer
+
+    'メモ: 以下のプロシージャは Windows フォーム デザイナーで必要です。
+    'Windows フォーム デザイナーを使用して変更できます。  
+    'コード エディターを使って変更しないでください。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim CheckBoxCellType1 As FarPoint.Win.Spread.CellType.CheckBoxCellType = New FarPoint.Win.Spread.CellType.CheckBoxCellType()
+        Dim ButtonCellType1 As FarPoint.Win.Spread.CellType.ButtonCellType = New FarPoint.Win.Spread.CellType.ButtonCellType()
+        Dim TextCellType1 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType2 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType3 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType4 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim NumberCellType1 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        Dim NumberCellType2 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        Dim MaskCellType1 As FarPoint.Win.Spread.CellType.MaskCellType = New FarPoint.Win.Spread.CellType.MaskCellType()
+        Dim TextCellType5 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim TextCellType6 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim NumberCellType3 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        Dim TextCellType7 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim SpreadResizePolicy1 As cmn.SpreadResizePolicy = New cmn.SpreadResizePolicy()
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.fp_list = New FarPoint.Win.Spread.FpSpread()
+        Me.fps_list = New FarPoint.Win.Spread.SheetView()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.Panel5 = New System.Windows.Forms.Panel()
+        Me.rb_yoteidt = New System.Windows.Forms.RadioButton()
+        Me.rb_hassoudt = New System.Windows.Forms.RadioButton()
+        Me.rb_ukedt = New System.Windows.Forms.RadioButton()
+        Me.cb_ikkatu_print = New System.Windows.Forms.Button()
+        Me.cb_off = New System.Windows.Forms.Button()
+        Me.cb_on = New System.Windows.Forms.Button()
+        Me.gb_hiduke = New System.Windows.Forms.GroupBox()
+        Me.cb_calendar_e = New System.Windows.Forms.Button()
+        Me.txt_dte = New ExTextBoxs.ExTextBox()
+        Me.cb_calendar_s = New System.Windows.Forms.Button()
+        Me.lbl_dt_kara = New System.Windows.Forms.Label()
+        Me.txt_dts = New ExTextBoxs.ExTextBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.mtb_me = New ExTextBoxs.ExTextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.mtb_ms = New ExTextBoxs.ExTextBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.mtb_y = New ExTextBoxs.ExTextBox()
+        Me.rb_dt2 = New System.Windows.Forms.RadioButton()
+        Me.rb_dt1 = New System.Windows.Forms.RadioButton()
+        Me.cb_search = New System.Windows.Forms.Button()
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.rb_bunrui2 = New System.Windows.Forms.RadioButton()
+        Me.rb_tel = New System.Windows.Forms.RadioButton()
+        Me.rb_name = New System.Windows.Forms.RadioButton()
+        Me.rb_add = New System.Windows.Forms.RadioButton()
+        Me.rb_bunrui = New System.Windows.Forms.RadioButton()
+        Me.rb_kana = New System.Windows.Forms.RadioButton()
+        Me.txt_con = New ExTextBoxs.ExTextBox()
+        Me.cbo_con = New System.Windows.Forms.ComboBox()
+        Me.cbo_con2 = New System.Windows.Forms.ComboBox()
+        Me.Panel4 = New System.Windows.Forms.Panel()
+        Me.lbl_kensu = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.cb_close = New System.Windows.Forms.Button()
+        Me.cb_print = New System.Windows.Forms.Button()
+        Me.GcResize1 = New GrapeCity.Win.Components.GcResize(Me.components)
+        Me.TableLayoutPanel1.SuspendLayout()
+        CType(Me.fp_list, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.fps_list, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel2.SuspendLayout()
+        Me.Panel5.SuspendLayout()
+        Me.gb_hiduke.SuspendLayout()
+        Me.Panel3.SuspendLayout()
+        Me.Panel4.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        CType(Me.GcResize1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.ColumnCount = 1
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.fp_list, 0, 2)
+        Me.TableLayoutPanel1.Controls.Add(Me.Panel2, 0, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.Panel4, 0, 3)
+        Me.TableLayoutPanel1.Controls.Add(Me.Panel1, 0, 0)
+        Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(0, 0)
+        Me.TableLayoutPanel1.Margin = New System.Windows.Forms.Padding(5)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.TableLayoutPanel1.RowCount = 4
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 61.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 131.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 30.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(1008, 729)
+        Me.TableLayoutPanel1.TabIndex = 0
+        '
+        'fp_list
+        '
+        Me.fp_list.AccessibleDescription = "fp_list, Sheet1, Row 0, Column 0, "
+        Me.fp_list.BackColor = System.Drawing.SystemColors.Control
+        Me.fp_list.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.fp_list.EditModePermanent = True
+        Me.fp_list.EditModeReplace = True
+        Me.fp_list.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fp_list.HorizontalScrollBarPolicy = FarPoint.Win.Spread.ScrollBarPolicy.AsNeeded
+        Me.fp_list.Location = New System.Drawing.Point(3, 195)
+        Me.fp_list.Name = "fp_list"
+        Me.fp_list.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.fp_list.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.fps_list})
+        Me.fp_list.Size = New System.Drawing.Size(1002, 501)
+        Me.fp_list.TabIndex = 1
+        Me.fp_list.VerticalScrollBarPolicy = FarPoint.Win.Spread.ScrollBarPolicy.AsNeeded
+        Me.fp_list.VisualStyles = FarPoint.Win.VisualStyles.[On]
+        '
+        'fps_list
+        '
+        Me.fps_list.Reset()
+        Me.fps_list.SheetName = "Sheet1"
+        Me.fps_list.ReferenceStyle = FarPoint.Win.Spread.Model.ReferenceStyle.R1C1
+        Me.fps_list.ColumnCount = 13
+        Me.fps_list.RowCount = 1
+        Me.fps_list.RowHeader.ColumnCount = 0
+        Me.fps_list.ActiveSkin = FarPoint.Win.Spread.DefaultSkins.Professional1
+        Me.fps_list.AlternatingRows.Get(0).BackColor = System.Drawing.Color.Lavender
+        Me.fps_list.AlternatingRows.Get(1).BackColor = System.Drawing.Color.WhiteSmoke
+        CType(Me.fps_list.ColumnFooter.Columns.Default, FarPoint.Win.Spread.Column).VisualStyles = FarPoint.Win.VisualStyles.[On]
+        Me.fps_list.ColumnFooter.DefaultStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.fps_list.ColumnFooter.DefaultStyle.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.ColumnFooter.DefaultStyle.ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnFooter.DefaultStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.ColumnFooter.DefaultStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.ColumnFooter.DefaultStyle.Parent = "HeaderDefault"
+        Me.fps_list.ColumnFooter.DefaultStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.ColumnFooter.DefaultStyle.VisualStyles = FarPoint.Win.VisualStyles.[On]
+        CType(Me.fps_list.ColumnFooter.Rows.Default, FarPoint.Win.Spread.Row).VisualStyles = FarPoint.Win.VisualStyles.[On]
+        Me.fps_list.ColumnFooterSheetCornerStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.fps_list.ColumnFooterSheetCornerStyle.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.ColumnFooterSheetCornerStyle.ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnFooterSheetCornerStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.ColumnFooterSheetCornerStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.ColumnFooterSheetCornerStyle.Parent = "HeaderDefault"
+        Me.fps_list.ColumnFooterSheetCornerStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.ColumnFooterSheetCornerStyle.VisualStyles = FarPoint.Win.VisualStyles.[On]
+        Me.fps_list.ColumnHeader.Cells.Get(0, 0).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 0).Value = "印刷"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 1).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.ColumnHeader.Cells.Get(0, 1).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 1).Value = " "
+        Me.fps_list.ColumnHeader.Cells.Get(0, 2).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.ColumnHeader.Cells.Get(0, 2).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 2).Value = "請求先名"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 3).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.ColumnHeader.Cells.Get(0, 3).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 3).Value = "電話番号"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 4).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.ColumnHeader.Cells.Get(0, 4).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 4).Value = "県"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 5).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.ColumnHeader.Cells.Get(0, 5).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 5).Value = "住所1"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 6).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.ColumnHeader.Cells.Get(0, 6).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 6).Value = "請求金額(送料込)"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 7).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 7).Value = "(内)送料"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 8).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 8).Value = "郵便番号"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 9).Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.ColumnHeader.Cells.Get(0, 9).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 9).Value = "住所2"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 10).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 10).Value = "お客様番号"
+        Me.fps_list.ColumnHeader.Cells.Get(0, 11).ForeColor = System.Drawing.Color.White
+        Me.fps_list.ColumnHeader.Cells.Get(0, 11).Value = "DBコード"
+        CType(Me.fps_list.ColumnHeader.Columns.Default, FarPoint.Win.Spread.Column).VisualStyles = FarPoint.Win.VisualStyles.[On]
+        Me.fps_list.ColumnHeader.DefaultStyle.BackColor = System.Drawing.Color.MidnightBlue
+        Me.fps_list.ColumnHeader.DefaultStyle.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.ColumnHeader.DefaultStyle.ForeColor = System.Drawing.Color.WhiteSmoke
+        Me.fps_list.ColumnHeader.DefaultStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.ColumnHeader.DefaultStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.ColumnHeader.DefaultStyle.Parent = "HeaderDefault"
+        Me.fps_list.ColumnHeader.DefaultStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.ColumnHeader.DefaultStyle.VisualStyles = FarPoint.Win.VisualStyles.[On]
+        CType(Me.fps_list.ColumnHeader.Rows.Default, FarPoint.Win.Spread.Row).VisualStyles = FarPoint.Win.VisualStyles.[On]
+        Me.fps_list.ColumnHeader.Rows.Get(0).Height = 38.0!
+        Me.fps_list.Columns.Get(0).AllowAutoSort = True
+        Me.fps_list.Columns.Get(0).BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.fps_list.Columns.Get(0).CellType = CheckBoxCellType1
+        Me.fps_list.Columns.Get(0).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
+        Me.fps_list.Columns.Get(0).Label = "印刷"
+        Me.fps_list.Columns.Get(0).Width = 45.0!
+        ButtonCellType1.ButtonColor2 = System.Drawing.SystemColors.ButtonFace
+        ButtonCellType1.ShadowSize = 3
+        ButtonCellType1.Text = "個別印刷"
+        Me.fps_list.Columns.Get(1).CellType = ButtonCellType1
+        Me.fps_list.Columns.Get(1).Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.Columns.Get(1).Label = " "
+        Me.fps_list.Columns.Get(1).Locked = False
+        Me.fps_list.Columns.Get(1).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        Me.fps_list.Columns.Get(1).Width = 75.0!
+        Me.fps_list.Columns.Get(2).AllowAutoSort = True
+        TextCellType1.AllowEditorVerticalAlign = True
+        TextCellType1.CharacterSet = FarPoint.Win.Spread.CellType.CharacterSet.AllIME
+        TextCellType1.MaxLength = 50
+        Me.fps_list.Columns.Get(2).CellType = TextCellType1
+        Me.fps_list.Columns.Get(2).Label = "請求先名"
+        Me.fps_list.Columns.Get(2).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        Me.fps_list.Columns.Get(2).Width = 170.0!
+        Me.fps_list.Columns.Get(3).AllowAutoSort = True
+        TextCellType2.AllowEditorVerticalAlign = True
+        TextCellType2.CharacterSet = FarPoint.Win.Spread.CellType.CharacterSet.AllIME
+        TextCellType2.MaxLength = 15
+        Me.fps_list.Columns.Get(3).CellType = TextCellType2
+        Me.fps_list.Columns.Get(3).Label = "電話番号"
+        Me.fps_list.Columns.Get(3).Width = 113.0!
+        Me.fps_list.Columns.Get(4).AllowAutoSort = True
+        TextCellType3.AllowEditorVerticalAlign = True
+        TextCellType3.CharacterSet = FarPoint.Win.Spread.CellType.CharacterSet.AllIME
+        TextCellType3.MaxLength = 50
+        Me.fps_list.Columns.Get(4).CellType = TextCellType3
+        Me.fps_list.Columns.Get(4).Label = "県"
+        Me.fps_list.Columns.Get(4).Width = 73.0!
+        Me.fps_list.Columns.Get(5).AllowAutoSort = True
+        TextCellType4.AllowEditorVerticalAlign = True
+        TextCellType4.CharacterSet = FarPoint.Win.Spread.CellType.CharacterSet.AllIME
+        TextCellType4.MaxLength = 50
+        Me.fps_list.Columns.Get(5).CellType = TextCellType4
+        Me.fps_list.Columns.Get(5).Label = "住所1"
+        Me.fps_list.Columns.Get(5).Width = 180.0!
+        Me.fps_list.Columns.Get(6).AllowAutoSort = True
+        NumberCellType1.AllowEditorVerticalAlign = True
+        NumberCellType1.DecimalPlaces = 0
+        NumberCellType1.FixedPoint = False
+        NumberCellType1.MaximumValue = 999999999.0R
+        NumberCellType1.MinimumValue = -999999999.0R
+        NumberCellType1.ShowSeparator = True
+        Me.fps_list.Columns.Get(6).CellType = NumberCellType1
+        Me.fps_list.Columns.Get(6).Label = "請求金額(送料込)"
+        Me.fps_list.Columns.Get(6).Width = 95.0!
+        Me.fps_list.Columns.Get(7).AllowAutoSort = True
+        NumberCellType2.AllowEditorVerticalAlign = True
+        NumberCellType2.DecimalPlaces = 0
+        NumberCellType2.FixedPoint = False
+        NumberCellType2.MaximumValue = 999999999.0R
+        NumberCellType2.MinimumValue = -999999999.0R
+        NumberCellType2.ShowSeparator = True
+        Me.fps_list.Columns.Get(7).CellType = NumberCellType2
+        Me.fps_list.Columns.Get(7).Label = "(内)送料"
+        Me.fps_list.Columns.Get(7).Width = 95.0!
+        Me.fps_list.Columns.Get(8).AllowAutoSort = True
+        MaskCellType1.AllowEditorVerticalAlign = True
+        MaskCellType1.Mask = "###-####"
+        MaskCellType1.StringTrim = System.Drawing.StringTrimming.Word
+        Me.fps_list.Columns.Get(8).CellType = MaskCellType1
+        Me.fps_list.Columns.Get(8).Label = "郵便番号"
+        Me.fps_list.Columns.Get(8).Width = 94.0!
+        Me.fps_list.Columns.Get(9).AllowAutoSort = True
+        TextCellType5.AllowEditorVerticalAlign = True
+        TextCellType5.CharacterSet = FarPoint.Win.Spread.CellType.CharacterSet.AllIME
+        TextCellType5.MaxLength = 50
+        Me.fps_list.Columns.Get(9).CellType = TextCellType5
+        Me.fps_list.Columns.Get(9).Label = "住所2"
+        Me.fps_list.Columns.Get(9).Width = 150.0!
+        Me.fps_list.Columns.Get(10).AllowAutoSort = True
+        TextCellType6.AllowEditorVerticalAlign = True
+        Me.fps_list.Columns.Get(10).CellType = TextCellType6
+        Me.fps_list.Columns.Get(10).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Right
+        Me.fps_list.Columns.Get(10).Label = "お客様番号"
+        Me.fps_list.Columns.Get(10).Width = 113.0!
+        NumberCellType3.AllowEditorVerticalAlign = True
+        NumberCellType3.DecimalPlaces = 0
+        NumberCellType3.MaximumValue = 9999999.0R
+        NumberCellType3.MinimumValue = 0.0R
+        Me.fps_list.Columns.Get(11).CellType = NumberCellType3
+        Me.fps_list.Columns.Get(11).Label = "DBコード"
+        Me.fps_list.Columns.Get(11).Width = 82.0!
+        TextCellType7.AllowEditorVerticalAlign = True
+        Me.fps_list.Columns.Get(12).CellType = TextCellType7
+        Me.fps_list.Columns.Get(12).Visible = False
+        Me.fps_list.DefaultStyle.BackColor = System.Drawing.Color.White
+        Me.fps_list.DefaultStyle.ForeColor = System.Drawing.Color.Black
+        Me.fps_list.DefaultStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.DefaultStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.DefaultStyle.Parent = "DataAreaDefault"
+        Me.fps_list.DefaultStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        Me.fps_list.FilterBar.DefaultStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.fps_list.FilterBar.DefaultStyle.ForeColor = System.Drawing.Color.White
+        Me.fps_list.FilterBar.DefaultStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.FilterBar.DefaultStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.FilterBar.DefaultStyle.Parent = "FilterBarDefault"
+        Me.fps_list.FilterBar.DefaultStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.FilterBar.DefaultStyle.VisualStyles = FarPoint.Win.VisualStyles.[On]
+        Me.fps_list.FilterBarHeaderStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.fps_list.FilterBarHeaderStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.FilterBarHeaderStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.FilterBarHeaderStyle.Parent = "RowHeaderDefault"
+        Me.fps_list.FilterBarHeaderStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.FilterBarHeaderStyle.VisualStyles = FarPoint.Win.VisualStyles.[On]
+        Me.fps_list.LockForeColor = System.Drawing.Color.Black
+        Me.fps_list.OperationMode = FarPoint.Win.Spread.OperationMode.RowMode
+        CType(Me.fps_list.RowHeader.Columns.Default, FarPoint.Win.Spread.Column).Resizable = False
+        CType(Me.fps_list.RowHeader.Columns.Default, FarPoint.Win.Spread.Column).VisualStyles = FarPoint.Win.VisualStyles.[On]
+        Me.fps_list.RowHeader.DefaultStyle.BackColor = System.Drawing.Color.MidnightBlue
+        Me.fps_list.RowHeader.DefaultStyle.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.fps_list.RowHeader.DefaultStyle.ForeColor = System.Drawing.Color.White
+        Me.fps_list.RowHeader.DefaultStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.RowHeader.DefaultStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.RowHeader.DefaultStyle.Parent = "RowHeaderDefault"
+        Me.fps_list.RowHeader.DefaultStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.RowHeader.DefaultStyle.VisualStyles = FarPoint.Win.VisualStyles.[On]
+        CType(Me.fps_list.RowHeader.Rows.Default, FarPoint.Win.Spread.Row).VisualStyles = FarPoint.Win.VisualStyles.[On]
+        CType(Me.fps_list.Rows.Default, FarPoint.Win.Spread.Row).Height = 26.0!
+        Me.fps_list.SheetCornerStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(132, Byte), Integer))
+        Me.fps_list.SheetCornerStyle.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.fps_list.SheetCornerStyle.ForeColor = System.Drawing.Color.White
+        Me.fps_list.SheetCornerStyle.HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.General
+        Me.fps_list.SheetCornerStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.fps_list.SheetCornerStyle.Parent = "CornerDefault"
+        Me.fps_list.SheetCornerStyle.VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.General
+        Me.fps_list.SheetCornerStyle.VisualStyles = FarPoint.Win.VisualStyles.[On]
+        Me.fps_list.ReferenceStyle = FarPoint.Win.Spread.Model.ReferenceStyle.A1
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.Panel5)
+        Me.Panel2.Controls.Add(Me.cb_ikkatu_print)
+        Me.Panel2.Controls.Add(Me.cb_off)
+        Me.Panel2.Controls.Add(Me.cb_on)
+        Me.Panel2.Controls.Add(Me.gb_hiduke)
+        Me.Panel2.Controls.Add(Me.cb_search)
+        Me.Panel2.Controls.Add(Me.Panel3)
+        Me.Panel2.Controls.Add(Me.txt_con)
+        Me.Panel2.Controls.Add(Me.cbo_con)
+        Me.Panel2.Controls.Add(Me.cbo_con2)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel2.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Panel2.Location = New System.Drawing.Point(3, 64)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(1002, 125)
+        Me.Panel2.TabIndex = 0
+        '
+        'Panel5
+        '
+        Me.Panel5.Controls.Add(Me.rb_yoteidt)
+        Me.Panel5.Controls.Add(Me.rb_hassoudt)
+        Me.Panel5.Controls.Add(Me.rb_ukedt)
+        Me.Panel5.Location = New System.Drawing.Point(22, 3)
+        Me.Panel5.Name = "Panel5"
+        Me.Panel5.Padding = New System.Windows.Forms.Padding(20, 0, 0, 0)
+        Me.Panel5.Size = New System.Drawing.Size(245, 25)
+        Me.Panel5.TabIndex = 0
+        '
+        'rb_yoteidt
+        '
+        Me.rb_yoteidt.Dock = System.Windows.Forms.DockStyle.Left
+        Me.rb_yoteidt.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.rb_yoteidt.Location = New System.Drawing.Point(166, 0)
+        Me.rb_yoteidt.Name = "rb_yoteidt"
+        Me.rb_yoteidt.Size = New System.Drawing.Size(73, 25)
+        Me.rb_yoteidt.TabIndex = 2
+        Me.rb_yoteidt.Text = "予定日"
+        Me.rb_yoteidt.UseVisualStyleBackColor = True
+        '
+        'rb_hassoudt
+        '
+        Me.rb_hassoudt.Dock = System.Windows.Forms.DockStyle.Left
+        Me.rb_hassoudt.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.rb_hassoudt.Location = New System.Drawing.Point(93, 0)
+        Me.rb_hassoudt.Name = "rb_hassoudt"
+        Me.rb_hassoudt.Size = New System.Drawing.Size(73, 25)
+        Me.rb_hassoudt.TabIndex = 1
+        Me.rb_hassoudt.Text = "発送日"
+        Me.rb_hassoudt.UseVisualStyleBackColor = True
+        '
+        'rb_ukedt
+        '
+        Me.rb_ukedt.Checked = True
+        Me.rb_ukedt.Dock = System.Windows.Forms.DockStyle.Left
+        Me.rb_ukedt.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.rb_ukedt.Location = New System.Drawing.Point(20, 0)
+        Me.rb_ukedt.Name = "rb_ukedt"
+        Me.rb_ukedt.Size = New System.Drawing.Size(73, 25)
+        Me.rb_ukedt.TabIndex = 0
+        Me.rb_ukedt.TabStop = True
+        Me.rb_ukedt.Text = "受付日"
+        Me.rb_ukedt.UseVisualStyleBackColor = True
+        '
+        'cb_ikkatu_print
+        '
+        Me.cb_ikkatu_print.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_ikkatu_print.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_ikkatu_print.Location = New System.Drawing.Point(155, 97)
+        Me.cb_ikkatu_print.Name = "cb_ikkatu_print"
+        Me.cb_ikkatu_print.Size = New System.Drawing.Size(172, 28)
+        Me.cb_ikkatu_print.TabIndex = 19
+        Me.cb_ikkatu_print.Text = "請求書一括印刷"
+        Me.cb_ikkatu_print.UseVisualStyleBackColor = True
+        '
+        'cb_off
+        '
+        Me.cb_off.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_off.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_off.Location = New System.Drawing.Point(64, 97)
+        Me.cb_off.Name = "cb_off"
+        Me.cb_off.Size = New System.Drawing.Size(65, 28)
+        Me.cb_off.TabIndex = 18
+        Me.cb_off.Text = "全てOFF"
+        Me.cb_off.UseVisualStyleBackColor = True
+        '
+        'cb_on
+        '
+        Me.cb_on.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_on.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_on.Location = New System.Drawing.Point(0, 97)
+        Me.cb_on.Name = "cb_on"
+        Me.cb_on.Size = New System.Drawing.Size(65, 28)
+        Me.cb_on.TabIndex = 17
+        Me.cb_on.Text = "全てON"
+        Me.cb_on.UseVisualStyleBackColor = True
+        '
+        'gb_hiduke
+        '
+        Me.gb_hiduke.Controls.Add(Me.cb_calendar_e)
+        Me.gb_hiduke.Controls.Add(Me.txt_dte)
+        Me.gb_hiduke.Controls.Add(Me.cb_calendar_s)
+        Me.gb_hiduke.Controls.Add(Me.lbl_dt_kara)
+        Me.gb_hiduke.Controls.Add(Me.txt_dts)
+        Me.gb_hiduke.Controls.Add(Me.Label4)
+        Me.gb_hiduke.Controls.Add(Me.mtb_me)
+        Me.gb_hiduke.Controls.Add(Me.Label3)
+        Me.gb_hiduke.Controls.Add(Me.Label2)
+        Me.gb_hiduke.Controls.Add(Me.mtb_ms)
+        Me.gb_hiduke.Controls.Add(Me.Label6)
+        Me.gb_hiduke.Controls.Add(Me.mtb_y)
+        Me.gb_hiduke.Controls.Add(Me.rb_dt2)
+        Me.gb_hiduke.Controls.Add(Me.rb_dt1)
+        Me.gb_hiduke.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.gb_hiduke.Location = New System.Drawing.Point(6, 8)
+        Me.gb_hiduke.Name = "gb_hiduke"
+        Me.gb_hiduke.Size = New System.Drawing.Size(320, 84)
+        Me.gb_hiduke.TabIndex = 1
+        Me.gb_hiduke.TabStop = False
+        '
+        'cb_calendar_e
+        '
+        Me.cb_calendar_e.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_calendar_e.Font = New System.Drawing.Font("ＭＳ ゴシック", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_calendar_e.Location = New System.Drawing.Point(277, 54)
+        Me.cb_calendar_e.Name = "cb_calendar_e"
+        Me.cb_calendar_e.Size = New System.Drawing.Size(27, 23)
+        Me.cb_calendar_e.TabIndex = 33
+        Me.cb_calendar_e.TabStop = False
+        Me.cb_calendar_e.Text = "▼"
+        Me.cb_calendar_e.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.cb_calendar_e.UseVisualStyleBackColor = True
+        '
+        'txt_dte
+        '
+        Me.txt_dte.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Numeric_Date
+        Me.txt_dte.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.txt_dte.Format = "yyyy/MM/dd"
+        Me.txt_dte.GetNonFormatText = ""
+        Me.txt_dte.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.txt_dte.Location = New System.Drawing.Point(189, 54)
+        Me.txt_dte.MaxLength = 8
+        Me.txt_dte.Name = "txt_dte"
+        Me.txt_dte.OriginalBackColor = System.Drawing.Color.White
+        Me.txt_dte.OriginalText = ""
+        Me.txt_dte.Size = New System.Drawing.Size(88, 23)
+        Me.txt_dte.TabIndex = 6
+        Me.txt_dte.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'cb_calendar_s
+        '
+        Me.cb_calendar_s.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_calendar_s.Font = New System.Drawing.Font("ＭＳ ゴシック", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_calendar_s.Location = New System.Drawing.Point(124, 54)
+        Me.cb_calendar_s.Name = "cb_calendar_s"
+        Me.cb_calendar_s.Size = New System.Drawing.Size(27, 23)
+        Me.cb_calendar_s.TabIndex = 31
+        Me.cb_calendar_s.TabStop = False
+        Me.cb_calendar_s.Text = "▼"
+        Me.cb_calendar_s.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.cb_calendar_s.UseVisualStyleBackColor = True
+        '
+        'lbl_dt_kara
+        '
+        Me.lbl_dt_kara.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.lbl_dt_kara.Location = New System.Drawing.Point(155, 55)
+        Me.lbl_dt_kara.Name = "lbl_dt_kara"
+        Me.lbl_dt_kara.Size = New System.Drawing.Size(30, 19)
+        Me.lbl_dt_kara.TabIndex = 34
+        Me.lbl_dt_kara.Text = "～"
+        Me.lbl_dt_kara.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        '
+        'txt_dts
+        '
+        Me.txt_dts.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Numeric_Date
+        Me.txt_dts.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.txt_dts.Format = "yyyy/MM/dd"
+        Me.txt_dts.GetNonFormatText = ""
+        Me.txt_dts.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.txt_dts.Location = New System.Drawing.Point(36, 54)
+        Me.txt_dts.MaxLength = 8
+        Me.txt_dts.Name = "txt_dts"
+        Me.txt_dts.OriginalBackColor = System.Drawing.Color.White
+        Me.txt_dts.OriginalText = ""
+        Me.txt_dts.Size = New System.Drawing.Size(88, 23)
+        Me.txt_dts.TabIndex = 5
+        Me.txt_dts.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'Label4
+        '
+        Me.Label4.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label4.Location = New System.Drawing.Point(218, 24)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(19, 19)
+        Me.Label4.TabIndex = 8
+        Me.Label4.Text = "月"
+        Me.Label4.TextAlign = System.Drawing.ContentAlignment.BottomLeft
+        '
+        'mtb_me
+        '
+        Me.mtb_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Numeric
+        Me.mtb_me.Enabled = False
+        Me.mtb_me.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.mtb_me.Format = "00"
+        Me.mtb_me.GetNonFormatText = ""
+        Me.mtb_me.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.mtb_me.Location = New System.Drawing.Point(190, 22)
+        Me.mtb_me.Name = "mtb_me"
+        Me.mtb_me.OriginalBackColor = System.Drawing.Color.White
+        Me.mtb_me.OriginalText = ""
+        Me.mtb_me.Size = New System.Drawing.Size(24, 23)
+        Me.mtb_me.TabIndex = 3
+        Me.mtb_me.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label3
+        '
+        Me.Label3.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label3.Location = New System.Drawing.Point(155, 24)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(30, 19)
+        Me.Label3.TabIndex = 6
+        Me.Label3.Text = "～"
+        Me.Label3.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        '
+        'Label2
+        '
+        Me.Label2.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label2.Location = New System.Drawing.Point(131, 24)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(19, 19)
+        Me.Label2.TabIndex = 5
+        Me.Label2.Text = "月"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.BottomLeft
+        '
+        'mtb_ms
+        '
+        Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Numeric
+        Me.mtb_ms.Enabled = False
+        Me.mtb_ms.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.mtb_ms.Format = "00"
+        Me.mtb_ms.GetNonFormatText = ""
+        Me.mtb_ms.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.mtb_ms.Location = New System.Drawing.Point(103, 22)
+        Me.mtb_ms.Name = "mtb_ms"
+        Me.mtb_ms.OriginalBackColor = System.Drawing.Color.White
+        Me.mtb_ms.OriginalText = ""
+        Me.mtb_ms.Size = New System.Drawing.Size(24, 23)
+        Me.mtb_ms.TabIndex = 2
+        Me.mtb_ms.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label6
+        '
+        Me.Label6.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label6.Location = New System.Drawing.Point(78, 24)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(19, 19)
+        Me.Label6.TabIndex = 3
+        Me.Label6.Text = "年"
+        Me.Label6.TextAlign = System.Drawing.ContentAlignment.BottomLeft
+        '
+        'mtb_y
+        '
+        Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Numeric
+        Me.mtb_y.Enabled = False
+        Me.mtb_y.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.mtb_y.Format = "0000"
+        Me.mtb_y.GetNonFormatText = ""
+        Me.mtb_y.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.mtb_y.Location = New System.Drawing.Point(36, 22)
+        Me.mtb_y.Name = "mtb_y"
+        Me.mtb_y.OriginalBackColor = System.Drawing.Color.White
+        Me.mtb_y.OriginalText = ""
+        Me.mtb_y.Size = New System.Drawing.Size(39, 23)
+        Me.mtb_y.TabIndex = 1
+        Me.mtb_y.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'rb_dt2
+        '
+        Me.rb_dt2.AutoSize = True
+        Me.rb_dt2.Checked = True
+        Me.rb_dt2.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.rb_dt2.Location = New System.Drawing.Point(16, 59)
+        Me.rb_dt2.Name = "rb_dt2"
+        Me.rb_dt2.Size = New System.Drawing.Size(14, 13)
+        Me.rb_dt2.TabIndex = 4
+        Me.rb_dt2.TabStop = True
+        Me.rb_dt2.UseVisualStyleBackColor = True
+        '
+        'rb_dt1
+        '
+        Me.rb_dt1.AutoSize = True
+        Me.rb_dt1.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.rb_dt1.Location = New System.Drawing.Point(16, 27)
+        Me.rb_dt1.Name = "rb_dt1"
+        Me.rb_dt1.Size = New System.Drawing.Size(14, 13)
+        Me.rb_dt1.TabIndex = 0
+        Me.rb_dt1.UseVisualStyleBackColor = True
+        '
+        'cb_search
+        '
+        Me.cb_search.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_search.Font = New System.Drawing.Font("MS UI Gothic", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_search.Location = New System.Drawing.Point(663, 38)
+        Me.cb_search.Margin = New System.Windows.Forms.Padding(4)
+        Me.cb_search.Name = "cb_search"
+        Me.cb_search.Size = New System.Drawing.Size(138, 37)
+        Me.cb_search.TabIndex = 5
+        Me.cb_search.Text = "検索"
+        Me.cb_search.UseVisualStyleBackColor = True
+        '
+        'Panel3
+        '
+        Me.Panel3.Controls.Add(Me.rb_bunrui2)
+        Me.Panel3.Controls.Add(Me.rb_tel)
+        Me.Panel3.Controls.Add(Me.rb_name)
+        Me.Panel3.Controls.Add(Me.rb_add)
+        Me.Panel3.Controls.Add(Me.rb_bunrui)
+        Me.Panel3.Controls.Add(Me.rb_kana)
+        Me.Panel3.Location = New System.Drawing.Point(331, 9)
+        Me.Panel3.Name = "Panel3"
+        Me.Panel3.Size = New System.Drawing.Size(327, 51)
+        Me.Panel3.TabIndex = 2
+        '
+        'rb_bunrui2
+        '
+        Me.rb_bunrui2.Location = New System.Drawing.Point(210, 28)
+        Me.rb_bunrui2.Name = "rb_bunrui2"
+        Me.rb_bunrui2.Size = New System.Drawing.Size(114, 20)
+        Me.rb_bunrui2.TabIndex = 5
+        Me.rb_bunrui2.Text = "お客様分類2"
+        Me.rb_bunrui2.UseVisualStyleBackColor = True
+        '
+        'rb_tel
+        '
+        Me.rb_tel.Location = New System.Drawing.Point(210, 3)
+        Me.rb_tel.Name = "rb_tel"
+        Me.rb_tel.Size = New System.Drawing.Size(91, 20)
+        Me.rb_tel.TabIndex = 2
+        Me.rb_tel.Text = "電話番号"
+        Me.rb_tel.UseVisualStyleBackColor = True
+        '
+        'rb_name
+        '
+        Me.rb_name.Location = New System.Drawing.Point(86, 3)
+        Me.rb_name.Name = "rb_name"
+        Me.rb_name.Size = New System.Drawing.Size(106, 20)
+        Me.rb_name.TabIndex = 1
+        Me.rb_name.Text = "氏名"
+        Me.rb_name.UseVisualStyleBackColor = True
+        '
+        'rb_add
+        '
+        Me.rb_add.Location = New System.Drawing.Point(6, 28)
+        Me.rb_add.Name = "rb_add"
+        Me.rb_add.Size = New System.Drawing.Size(71, 20)
+        Me.rb_add.TabIndex = 3
+        Me.rb_add.Text = "住所"
+        Me.rb_add.UseVisualStyleBackColor = True
+        '
+        'rb_bunrui
+        '
+        Me.rb_bunrui.Location = New System.Drawing.Point(86, 28)
+        Me.rb_bunrui.Name = "rb_bunrui"
+        Me.rb_bunrui.Size = New System.Drawing.Size(114, 20)
+        Me.rb_bunrui.TabIndex = 4
+        Me.rb_bunrui.Text = "お客様分類1"
+        Me.rb_bunrui.UseVisualStyleBackColor = True
+        '
+        'rb_kana
+        '
+        Me.rb_kana.Location = New System.Drawing.Point(6, 3)
+        Me.rb_kana.Name = "rb_kana"
+        Me.rb_kana.Size = New System.Drawing.Size(71, 20)
+        Me.rb_kana.TabIndex = 0
+        Me.rb_kana.Text = "ｶﾅ"
+        Me.rb_kana.UseVisualStyleBackColor = True
+        '
+        'txt_con
+        '
+        Me.txt_con.GetNonFormatText = ""
+        Me.txt_con.ImeMode = System.Windows.Forms.ImeMode.Hiragana
+        Me.txt_con.Location = New System.Drawing.Point(663, 10)
+        Me.txt_con.MaxLength = 50
+        Me.txt_con.Name = "txt_con"
+        Me.txt_con.OriginalBackColor = System.Drawing.Color.White
+        Me.txt_con.OriginalText = ""
+        Me.txt_con.Size = New System.Drawing.Size(248, 23)
+        Me.txt_con.TabIndex = 3
+        '
+        'cbo_con
+        '
+        Me.cbo_con.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cbo_con.FormattingEnabled = True
+        Me.cbo_con.Location = New System.Drawing.Point(663, 9)
+        Me.cbo_con.Name = "cbo_con"
+        Me.cbo_con.Size = New System.Drawing.Size(266, 24)
+        Me.cbo_con.TabIndex = 4
+        '
+        'cbo_con2
+        '
+        Me.cbo_con2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cbo_con2.FormattingEnabled = True
+        Me.cbo_con2.Location = New System.Drawing.Point(663, 9)
+        Me.cbo_con2.Name = "cbo_con2"
+        Me.cbo_con2.Size = New System.Drawing.Size(266, 24)
+        Me.cbo_con2.TabIndex = 20
+        '
+        'Panel4
+        '
+        Me.GcResize1.SetAllowResize(Me.Panel4, False)
+        Me.Panel4.Controls.Add(Me.lbl_kensu)
+        Me.Panel4.Controls.Add(Me.Label1)
+        Me.Panel4.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel4.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Panel4.Location = New System.Drawing.Point(3, 702)
+        Me.Panel4.Name = "Panel4"
+        Me.Panel4.Size = New System.Drawing.Size(1002, 24)
+        Me.Panel4.TabIndex = 3
+        '
+        'lbl_kensu
+        '
+        Me.lbl_kensu.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.lbl_kensu.Location = New System.Drawing.Point(119, 0)
+        Me.lbl_kensu.Name = "lbl_kensu"
+        Me.lbl_kensu.Size = New System.Drawing.Size(176, 24)
+        Me.lbl_kensu.TabIndex = 1
+        Me.lbl_kensu.Text = "0/0"
+        Me.lbl_kensu.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label1
+        '
+        Me.Label1.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.Label1.Location = New System.Drawing.Point(1, 0)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(120, 24)
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "印刷選択件数:"
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.cb_close)
+        Me.Panel1.Controls.Add(Me.cb_print)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel1.Location = New System.Drawing.Point(5, 5)
+        Me.Panel1.Margin = New System.Windows.Forms.Padding(5)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(998, 51)
+        Me.Panel1.TabIndex = 2
+        '
+        'cb_close
+        '
+        Me.cb_close.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_close.Dock = System.Windows.Forms.DockStyle.Left
+        Me.cb_close.Font = New System.Drawing.Font("ＭＳ ゴシック", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_close.Location = New System.Drawing.Point(125, 0)
+        Me.cb_close.Margin = New System.Windows.Forms.Padding(5)
+        Me.cb_close.Name = "cb_close"
+        Me.cb_close.Size = New System.Drawing.Size(125, 51)
+        Me.cb_close.TabIndex = 0
+        Me.cb_close.TabStop = False
+        Me.cb_close.Text = "戻る"
+        Me.cb_close.UseVisualStyleBackColor = True
+        '
+        'cb_print
+        '
+        Me.cb_print.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.cb_print.Dock = System.Windows.Forms.DockStyle.Left
+        Me.cb_print.Font = New System.Drawing.Font("ＭＳ ゴシック", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cb_print.Location = New System.Drawing.Point(0, 0)
+        Me.cb_print.Margin = New System.Windows.Forms.Padding(5)
+        Me.cb_print.Name = "cb_print"
+        Me.cb_print.Size = New System.Drawing.Size(125, 51)
+        Me.cb_print.TabIndex = 2
+        Me.cb_print.TabStop = False
+        Me.cb_print.Text = "抽出者ﾘｽﾄ印刷"
+        Me.cb_print.UseVisualStyleBackColor = True
+        '
+        'GcResize1
+        '
+        Me.GcResize1.ResizePolicies.Add(SpreadResizePolicy1)
+        Me.GcResize1.Target = Me
+        '
+        'Frm_search_seikyu
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.ClientSize = New System.Drawing.Size(1008, 729)
+        Me.ControlBox = False
+        Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.Font = New System.Drawing.Font("MS UI Gothic", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.KeyPreview = True
+        Me.Margin = New System.Windows.Forms.Padding(5)
+        Me.Name = "Frm_search_seikyu"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "請求書検索"
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        CType(Me.fp_list, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.fps_list, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        Me.Panel5.ResumeLayout(False)
+        Me.gb_hiduke.ResumeLayout(False)
+        Me.gb_hiduke.PerformLayout()
+        Me.Panel3.ResumeLayout(False)
+        Me.Panel4.ResumeLayout(False)
+        Me.Panel1.ResumeLayout(False)
+        CType(Me.GcResize1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents fp_list As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents fps_list As FarPoint.Win.Spread.SheetView
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents cb_close As System.Windows.Forms.Button
+    Friend WithEvents cb_print As System.Windows.Forms.Button
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents txt_con As ExTextBoxs.ExTextBox
+    Friend WithEvents cbo_con As System.Windows.Forms.ComboBox
+    Friend WithEvents rb_add As System.Windows.Forms.RadioButton
+    Friend WithEvents rb_tel As System.Windows.Forms.RadioButton
+    Friend WithEvents rb_name As System.Windows.Forms.RadioButton
+    Friend WithEvents rb_kana As System.Windows.Forms.RadioButton
+    Friend WithEvents rb_bunrui As System.Windows.Forms.RadioButton
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents lbl_kensu As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cb_search As System.Windows.Forms.Button
+    Friend WithEvents gb_hiduke As System.Windows.Forms.GroupBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents mtb_me As ExTextBoxs.ExTextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents mtb_ms As ExTextBoxs.ExTextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents mtb_y As ExTextBoxs.ExTextBox
+    Friend WithEvents rb_dt2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rb_dt1 As System.Windows.Forms.RadioButton
+    Friend WithEvents cb_calendar_e As System.Windows.Forms.Button
+    Friend WithEvents txt_dte As ExTextBoxs.ExTextBox
+    Friend WithEvents cb_calendar_s As System.Windows.Forms.Button
+    Friend WithEvents lbl_dt_kara As System.Windows.Forms.Label
+    Friend WithEvents txt_dts As ExTextBoxs.ExTextBox
+    Friend WithEvents rb_ukedt As System.Windows.Forms.RadioButton
+    Friend WithEvents rb_hassoudt As System.Windows.Forms.RadioButton
+    Friend WithEvents cb_off As System.Windows.Forms.Button
+    Friend WithEvents cb_on As System.Windows.Forms.Button
+    Friend WithEvents cb_ikkatu_print As System.Windows.Forms.Button
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents rb_yoteidt As System.Windows.Forms.RadioButton
+    Friend WithEvents rb_bunrui2 As System.Windows.Forms.RadioButton
+    Friend WithEvents cbo_con2 As System.Windows.Forms.ComboBox
+    Friend WithEvents GcResize1 As GrapeCity.Win.Components.GcResize
+End Class

@@ -1,0 +1,7 @@
+internal class NeverMatcher : LimitedMatcher
+{
+    internal override bool MatchesWithLimit(string[] tokens, long count, string text)
+    {
+        return false;
+    }
+}

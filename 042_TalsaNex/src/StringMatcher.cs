@@ -1,0 +1,4 @@
+internal abstract class StringMatcher
+{
+    internal abstract bool Matches(string pattern, string value);
+}

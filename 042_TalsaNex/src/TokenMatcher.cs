@@ -1,0 +1,4 @@
+internal abstract class TokenMatcher
+{
+    internal abstract bool Matches(string[] tokens, string value);
+}

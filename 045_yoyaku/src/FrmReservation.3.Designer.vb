@@ -1,0 +1,60 @@
+Partial Class FrmReservation
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents cmb_period_syohins As System.Windows.Forms.ComboBox
+    Friend WithEvents dtp_period_dte As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_period_dts As System.Windows.Forms.DateTimePicker
+    Friend WithEvents cmb_period_cycle As System.Windows.Forms.ComboBox
+    Friend WithEvents b_create_yotei_p As System.Windows.Forms.Button
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents pnl_spot_haitatsu_kibo As System.Windows.Forms.Panel
+    Friend WithEvents rb_spot_haitatsu_kibo_off As System.Windows.Forms.RadioButton
+    Friend WithEvents rb_spot_haitatsu_kibo_on As System.Windows.Forms.RadioButton
+    Friend WithEvents dtp_spot_haitatsu_kibo As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents txb_period_syohin_su As ExTextBoxs.ExTextBox
+    Friend WithEvents cmb_spot_syohin1 As System.Windows.Forms.ComboBox
+    Friend WithEvents txb_spot_syohin_amount1 As ExTextBoxs.ExTextBox
+    Friend WithEvents txb_spot_syohin_su1 As ExTextBoxs.ExTextBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents txb_spot_syohin_amount_sum As ExTextBoxs.ExTextBox
+    Friend WithEvents txb_spot_syohin_amount3 As ExTextBoxs.ExTextBox
+    Friend WithEvents txb_spot_syohin_amount2 As ExTextBoxs.ExTextBox
+    Friend WithEvents txb_spot_syohin_su3 As ExTextBoxs.ExTextBox
+    Friend WithEvents txb_spot_syohin_su2 As ExTextBoxs.ExTextBox
+    Friend WithEvents txb_spot_syohin_tanka3 As ExTextBoxs.ExTextBox
+    Friend WithEvents txb_spot_syohin_tanka2 As ExTextBoxs.ExTextBox
+    Friend WithEvents cmb_spot_syohin3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmb_spot_syohin2 As System.Windows.Forms.ComboBox
+    Friend WithEvents b_create_yotei_s As System.Windows.Forms.Button
+    Friend WithEvents txb_spot_syohin_tanka1 As ExTextBoxs.ExTextBox
+    Friend WithEvents lbl_dbcd As System.Windows.Forms.Label
+    Friend WithEvents txb_period_syohin_su2 As ExTextBoxs.ExTextBox
+    Friend WithEvents cmb_period_syohins2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents txb_period_syohin_su3 As ExTextBoxs.ExTextBox
+    Friend WithEvents cmb_period_syohins3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmb_hinagata As System.Windows.Forms.ComboBox
+    Friend WithEvents txb_spot_syohin_su_sum As ExTextBoxs.ExTextBox
+    Friend WithEvents txb_period_syohin_su_sum As ExTextBoxs.ExTextBox
+    Friend WithEvents cb_todoke As System.Windows.Forms.Button
+    Friend WithEvents cb_seikyu As System.Windows.Forms.Button
+    Friend WithEvents cb_irai As System.Windows.Forms.Button
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents fp_list As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents fps_list As FarPoint.Win.Spread.SheetView
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents pnl_c_yobi As System.Windows.Forms.Panel
+    Friend WithEvents ckb_c_yobi0 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckb_c_yobi6 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckb_c_yobi5 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckb_c_yobi4 As System.Windows.Forms.CheckBox
+
+End Class

@@ -1,0 +1,85 @@
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.ReportSource
+Imports CrystalDecisions.Shared
+Imports System
+Imports System.ComponentModel
+
+''' <summary>
+''' Typed wrapper over the crptYoyakuList.rpt layout embedded in this assembly. The layout itself
+''' decides what the report shows.
+''' </summary>
+Public Class crptYoyakuList
+	Inherits ReportClass
+
+	Public Sub New()
+	MyBase.New
+	End Sub
+	Public Overrides Property ResourceName() As String
+		Get
+			Return "crptYoyakuList.rpt"
+		End Get
+		Set
+			'Do nothing
+		End Set
+	End Property
+
+	Public Overrides Property NewGenerator() As Boolean
+		Get
+			' The setters here are empty, so these values are fixed and assigning them has no
+			' effect.
+			Return true
+		End Get
+		Set
+			'Do nothing
+		End Set
+	End Property
+
+	Public Overrides Property FullResourceName() As String
+		Get
+			' This must match the embedded resource name, which is the namespace plus
+			' ResourceName. Renaming either one breaks loading.
+			Return "yoyaku.crptYoyakuList.rpt"
+		End Get
+		Set
+			'Do nothing
+		End Set
+	End Property
+
+    <Browsable(false),  _
+     DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden) > _
+    Public ReadOnly Property Section1() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            ' Sections are picked by position, so Section1 to Section5 map to indexes 0 to 4.
+            ' Reordering sections in the layout changes what each property returns.
+            Return Me.ReportDefinition.Sections(0)
+        End Get
+    End Property
+    <Browsable(false),  _
+     DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden) > _
+    Public ReadOnly Property Section2() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(1)
+        End Get
+    End Property
+    <Browsable(false),  _
+     DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden) > _
+    Public ReadOnly Property Section3() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(2)
+        End Get
+    End Property
+    <Browsable(false),  _
+     DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden) > _
+    Public ReadOnly Property Section4() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(3)
+        End Get
+    End Property
+    <Browsable(false),  _
+     DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden) > _
+    Public ReadOnly Property Section5() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(4)
+        End Get
+    End Property
+End Class
