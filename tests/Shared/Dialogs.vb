@@ -1,0 +1,28 @@
+''' <summary>Answers the program's own dialogs in a test as a user would: types into them and presses their buttons.</summary>
+Public Module Dialogs
+
+    ''' <summary>Once the next modal dialog is up, sets its file name and presses its OK button (Save/Open).</summary>
+    Public Sub AnswerFileDialog(fileName As String)
+        OnNextDialog(Sub(f)
+                         For Each c As Control In f.Controls
+                             If TypeOf c Is ComboBox AndAlso DirectCast(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then c.Text = fileName
+                         Next
+                         For Each c As Control In f.Controls
+                             If TypeOf c Is Button AndAlso (c.Text = "Save" OrElse c.Text = "Open" OrElse c.Text = "OK") Then DirectCast(c, Button).PerformClick() : Exit For
+                         Next
+                     End Sub)
+    End Sub
+
+    ''' <summary>Runs the action on the top form once a new modal window has opened (on the UI thread).</summary>
+    Public Sub OnNextDialog(action As Action(Of Form))
+        Dim before = Application.OpenForms.Count
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               If Application.OpenForms.Count <= before Then Return
+                               t.Stop()
+                               action(Application.OpenForms(Application.OpenForms.Count - 1))
+                           End Sub
+        t.Start()
+    End Sub
+
+End Module
