@@ -30,6 +30,6 @@ database_up() {
   local db="Data Source=127.0.0.1,$port;Initial Catalog=TAKUHAI2008;User ID=sa;Password=takuhai"
   echo "CREATE DATABASE TAKUHAI2008" >"$data/create.sql"
   dotnet "$ROOT/bin/tools/SqlRun.dll" "$master" "$data/create.sql" || return 1
-  dotnet "$ROOT/bin/tools/SqlRun.dll" "$db" "$ROOT"/db/*.sql || return 1
-  if [ -f "$dir/RegistX.exe" ]; then (cd "$dir" && mono RegistX.exe /auto) || return 1; fi
+  dotnet "$ROOT/bin/tools/SqlRun.dll" "$db" "$ROOT/db/schema.sql" "$ROOT/db/functions.sql" "$ROOT/db/data.sql" || return 1
+  if [ -f "$dir/RegistX.exe" ]; then (cd "$dir" && if [ -z "$DISPLAY" ]; then xvfb-run -a mono RegistX.exe; else mono RegistX.exe; fi) || return 1; fi
 }

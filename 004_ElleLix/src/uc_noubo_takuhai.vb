@@ -1081,61 +1081,28 @@ Public Class uc_noubo_takuhai
     ''' <returns>端数処理した値</returns>
     ''' <remarks></remarks>
     Public Shared Function f_calchasusyori(ByVal val As Decimal, ByVal iDigits As Integer, ByVal hasusyori_cd As String) As Decimal
-        ' Rounds to five places first, so a quotient such as 73.999999… becomes 74 before
-        ' truncation instead of 73.
-        val = Math.Round(val, 5)
-        Select Case hasusyori_cd
-            Case "0" '四捨五入
-                val = ToHalfAdjust(val, iDigits)
-            Case "1" '切り捨て
-                val = ToRoundDown(val, iDigits)
-            Case "2" '切り上げ
-                val = ToRoundUp(val, iDigits)
-        End Select
-        Return val
+        Return Global.cmn.calcCommon.f_calchasusyori(val, iDigits, hasusyori_cd)
     End Function
 
     ''' <summary>四捨五入</summary>
     ''' <param name="dValue">丸め対象の倍精度浮動小数点数</param>
     ''' <param name="iDigits">戻り値の有効桁数の精度</param>
     Public Shared Function ToHalfAdjust(ByVal dValue As Decimal, ByVal iDigits As Integer) As Decimal
-        ' An iDigits of 0 gives a factor of 1, so the result is a whole number.
-        Dim dCoef As Decimal = CDec(Math.Pow(10, iDigits))
-
-        If dValue > 0 Then
-            ' Halves move away from zero: 2.5 gives 3 and -2.5 gives -3.
-            Return CDec(Math.Floor((dValue * dCoef) + 0.5) / dCoef)
-        Else
-            Return CDec(Math.Ceiling((dValue * dCoef) - 0.5) / dCoef)
-        End If
+        Return Global.cmn.calcCommon.ToHalfAdjust(dValue, iDigits)
     End Function
 
     ''' <summary>切捨て</summary>
     ''' <param name="dValue">丸め対象の倍精度浮動小数点数</param>
     ''' <param name="iDigits">戻り値の有効桁数の精度</param>
     Public Shared Function ToRoundDown(ByVal dValue As Decimal, ByVal iDigits As Integer) As Decimal
-        Dim dCoef As Decimal = CDec(Math.Pow(10, iDigits))
-
-        If dValue > 0 Then
-            ' Truncates toward zero: 2.7 gives 2 and -2.7 gives -2.
-            Return Math.Floor(dValue * dCoef) / dCoef
-        Else
-            Return Math.Ceiling(dValue * dCoef) / dCoef
-        End If
+        Return Global.cmn.calcCommon.ToRoundDown(dValue, iDigits)
     End Function
 
     ''' <summary>切上げ</summary>
     ''' <param name="dValue">丸め対象の倍精度浮動小数点数</param>
     ''' <param name="iDigits">戻り値の有効桁数の精度</param>
     Public Shared Function ToRoundUp(ByVal dValue As Decimal, ByVal iDigits As Integer) As Decimal
-        Dim dCoef As Decimal = CDec(Math.Pow(10, iDigits))
-
-        If dValue > 0 Then
-            ' Rounds away from zero: 2.1 gives 3 and -2.1 gives -3.
-            Return Math.Ceiling(dValue * dCoef) / dCoef
-        Else
-            Return Math.Floor(dValue * dCoef) / dCoef
-        End If
+        Return Global.cmn.calcCommon.ToRoundUp(dValue, iDigits)
     End Function
 
 #End Region
@@ -1146,9 +1113,7 @@ Public Class uc_noubo_takuhai
     ''' 29th. Callers here use only dte.
     ''' </summary>
     Public Shared Function GetMatujitu(ByVal kijun As Date, ByRef dte As Date) As Boolean
-        Dim daysInCurrentMonth As Integer = DateTime.DaysInMonth(kijun.Year, kijun.Month)
-        dte = DateTime.Parse(kijun.Year.ToString + "/" + kijun.Month.ToString + "/" + daysInCurrentMonth.ToString)
-
+        Return Global.cmn.calcCommon.GetMatujitu(kijun, dte)
     End Function
     Private Sub EnterKeyOff()        'ENTERキーのカーソル移動のキャンセル
         Dim im As New FarPoint.Win.Spread.InputMap

@@ -13,6 +13,22 @@ Public Module Dialogs
                      End Sub)
     End Sub
 
+    ''' <summary>Closes every message box the program shows from now on, keeping their texts in the list returned.</summary>
+    Public Function CollectMessages() As List(Of String)
+        Dim seen As New List(Of String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType().Name <> "MessageBoxForm" Then Continue For
+                                   Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                                   seen.Add(CStr(field.GetValue(f)))
+                                   f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Return seen
+    End Function
+
     ''' <summary>Runs the action on the top form once a new modal window has opened (on the UI thread).</summary>
     Public Sub OnNextDialog(action As Action(Of Form))
         Dim before = Application.OpenForms.Count
