@@ -70,6 +70,13 @@ Public Class Cls_customer
     Private Cbun2_ As String
 
     Private non_search_flg_ As String
+    Private Ctax_kbn_ As String
+
+    Public ReadOnly Property Ctax_kbn() As String
+        Get
+            Return Ctax_kbn_
+        End Get
+    End Property
 
     ''' <summary>
     ''' This setter tests with Is Nothing, so an empty string is stored as "". InsertCustomer and
@@ -1195,6 +1202,28 @@ Public Class Cls_customer
             ' exception keep their new values.
             MessageBox.Show(ex.Message)
             Return False
+        End Try
+        Return SearchKeyTaxKbn(id, compcd, con, tx)
+    End Function
+
+    '顧客の税区分を取得
+    Private Function SearchKeyTaxKbn(ByVal id As Int64, ByVal compcd As String, ByVal con As OleDb.OleDbConnection, ByVal tx As OleDb.OleDbTransaction) As Boolean
+        Dim cn As OleDb.OleDbConnection = con
+        If cn Is Nothing AndAlso MSSSqlConnect(cn, True) = False Then
+            Return False
+        End If
+        Try
+            If cn.State <> ConnectionState.Open Then cn.Open()
+            Using cmd As New OleDb.OleDbCommand("select tax_kbn from Customer where company_cd = ? and Customer_id = ?", cn, tx)
+                cmd.Parameters.AddWithValue("@company_cd", compcd)
+                cmd.Parameters.AddWithValue("@Customer_id", id)
+                Ctax_kbn_ = Convert.ToString(cmd.ExecuteScalar())
+            End Using
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Return False
+        Finally
+            If con Is Nothing Then cn.Close()
         End Try
         Return True
     End Function

@@ -372,7 +372,7 @@ internal class ArchiveReader
 			}
 		licensed = true;
 		storedOffset = record.RecordOffset;
-		if (record.RecordSize > Capacity)
+		if (record.RecordSize > Capacity())
 			{
 			Reconfigure((int)record.RecordSize);
 			}
@@ -713,9 +713,9 @@ internal class ArchiveReader
 		return 1;
 		}
 
-	internal int Count
+	internal int Count()
 		{
-		get { return count; }
+		return count;
 		}
 
 	internal int SkippedCount
@@ -723,14 +723,14 @@ internal class ArchiveReader
 		get { return skipped; }
 		}
 
-	internal bool IsLoaded
+	internal bool IsLoaded()
 		{
-		get { return loaded; }
+		return loaded;
 		}
 
-	internal long Capacity
+	internal long Capacity()
 		{
-		get { return pages.Length; }
+		return pages.Length;
 		}
 
 	internal long StoredOffset
@@ -820,9 +820,9 @@ internal class ArchiveReader
 			{
 			return -1L;
 			}
-		if (take > Capacity || take < 0L)
+		if (take > Capacity() || take < 0L)
 			{
-			take = Capacity;
+			take = Capacity();
 			}
 		if (mode == 2 || mode == 3)
 			{
@@ -923,7 +923,7 @@ internal class ArchiveReader
 									{
 									FillRecord(entry, block, index);
 									count++;
-									if (Capacity == count && skip != 0L)
+									if (Capacity() == count && skip != 0L)
 										{
 										return count;
 										}
@@ -1037,9 +1037,9 @@ internal class ArchiveReader
 			{
 			return -1L;
 			}
-		if (take > Capacity || take < 0L)
+		if (take > Capacity() || take < 0L)
 			{
-			take = Capacity;
+			take = Capacity();
 			}
 		if (mode == 2 || mode == 3)
 			{
@@ -1229,7 +1229,7 @@ internal class ArchiveReader
 										{
 										FillRecord(entry, block, index);
 										count++;
-										if (Capacity == count && skip != 0L)
+										if (Capacity() == count && skip != 0L)
 											{
 											return count;
 											}
@@ -1305,7 +1305,7 @@ internal class ArchiveReader
 			{
 			return;
 			}
-		for (long i = 0L; i < Count; i++)
+		for (long i = 0L; i < Count(); i++)
 			{
 			int position = pages[i].Name.LastIndexOf(Module.DecodeString("", 8));
 			if (position > 0)
@@ -1319,18 +1319,18 @@ internal class ArchiveReader
 
 	internal long MergeRecords(PageRecord[] records, long recordCount, long maximum, ref long total)
 		{
-		long kept = Count;
-		long size = Capacity + recordCount;
+		long kept = Count();
+		long size = Capacity() + recordCount;
 		PageRecord[] merged = new PageRecord[size];
 		merged.Initialize();
-		if (Count > 0)
+		if (Count() > 0)
 			{
-			Array.Copy(pages, 0, merged, 0, Count);
+			Array.Copy(pages, 0, merged, 0, Count());
 			}
 		long used = kept;
 		for (long i = 0L; i < recordCount; i++)
 			{
-			for (long j = 0L; j < Count; j++)
+			for (long j = 0L; j < Count(); j++)
 				{
 				if (string.Compare(records[i].Name, merged[j].Name) == 0)
 					{

@@ -23,9 +23,9 @@ internal sealed class NativeLocale
         get { return PackSortKey(0, 2); }
     }
 
-    public static uint DefaultLcid
+    public static uint DefaultLcid()
     {
-        get { return PackLcid(DefaultLanguage, 0); }
+        return PackLcid(DefaultLanguage, 0);
     }
 
     internal static string MapString(uint locale, uint flags, string source)

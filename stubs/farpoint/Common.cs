@@ -48,7 +48,7 @@ namespace FarPoint.Win
         public ComplexBorder(ComplexBorderSide left, ComplexBorderSide top, ComplexBorderSide right, ComplexBorderSide bottom) { Left = left; Top = top; Right = right; Bottom = bottom; }
         public ComplexBorder(ComplexBorderSide left, ComplexBorderSide top, ComplexBorderSide right, ComplexBorderSide bottom, ComplexBorderSide inside) : this(left, top, right, bottom) { }
         public ComplexBorder(ComplexBorderSide left, ComplexBorderSide top, ComplexBorderSide right, ComplexBorderSide bottom, ComplexBorderSide insideRow, ComplexBorderSide insideColumn) : this(left, top, right, bottom) { }
-        public ComplexBorder(ComplexBorderSide left, ComplexBorderSide top, ComplexBorderSide right, ComplexBorderSide bottom, ComplexBorderSide insideRow, ComplexBorderSide insideColumn, bool diagUp, bool diagDown) : this(left, top, right, bottom) { }
+        public ComplexBorder(ComplexBorderSide left, ComplexBorderSide top, ComplexBorderSide right, ComplexBorderSide bottom, ComplexBorderSide inside, bool diagUp, bool diagDown) : this(left, top, right, bottom) { }
         public ComplexBorderSide Left { get; set; }
         public ComplexBorderSide Top { get; set; }
         public ComplexBorderSide Right { get; set; }

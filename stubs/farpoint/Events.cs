@@ -33,7 +33,6 @@ namespace FarPoint.Win.Spread
         public void Remove(Keystroke k) { map.Remove(k); }
         public void Clear() { map.Clear(); }
         public object Get(Keystroke k) => map.TryGetValue(k, out var a) ? a : Parent?.Get(k);
-        public Keystroke[] Keys() { var a = new Keystroke[map.Count]; map.Keys.CopyTo(a, 0); return a; }
     }
 
     public class ActionMap

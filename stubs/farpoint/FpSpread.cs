@@ -85,17 +85,20 @@ namespace FarPoint.Win.Spread
         public int ActiveColumnIndex => ActiveSheet?.ActiveColumnIndex ?? -1;
         public void SetActiveCell(int r, int c) => ActiveSheet?.SetActiveCell(r, c);
         public void LoadFormulas(bool clearFirst) { Invalidate(); }
-        public void SetViewportLeftColumn(int viewport, int column) { hLeft = Math.Max(0, column - FrozenCols()); Invalidate(); }
+        // Viewport requests name a column/row; Layout turns them into scroll offsets once the sheet is set up.
+        int? leftReq, topReq;
+        public void SetViewportLeftColumn(int viewport, int column) { leftReq = column; Invalidate(); }
         public void SetViewportLeftColumn(int rowViewport, int colViewport, int column) => SetViewportLeftColumn(colViewport, column);
-        public void SetViewportTopRow(int viewport, int row) { vTop = Math.Max(0, ScrollIndexOf(ActiveSheet, row)); Invalidate(); }
+        public void SetViewportTopRow(int viewport, int row) { topReq = row; Invalidate(); }
         public void SetViewportTopRow(int rowViewport, int colViewport, int row) => SetViewportTopRow(rowViewport, row);
-        public int GetViewportTopRow(int viewport) => ActiveSheet == null ? 0 : Math.Min(ActiveSheet.RowCount - 1, ActiveSheet.FrozenRowCount + vTop);
+        public int GetViewportTopRow(int viewport) { var l = Layout(); return l.Rows.Skip(Math.Min(ActiveSheet?.FrozenRowCount ?? 0, l.Rows.Count)).FirstOrDefault()?.r ?? 0; }
         public int GetViewportLeftColumn(int viewport) => FrozenCols() + hLeft;
         public void SetActiveViewport(int rowViewport, int colViewport) { }
         public void SetActiveViewport(int a, int b, int c) { }
         public void ShowRow(int viewport, int row, VerticalPosition pos)
         {
             var s = ActiveSheet; if (s == null) return;
+            Layout();
             int idx = ScrollIndexOf(s, row); if (idx < 0) return;
             int fit = Math.Max(1, FitRows());
             if (pos == VerticalPosition.Top) vTop = idx;
@@ -187,6 +190,7 @@ namespace FarPoint.Win.Spread
             var rows = DisplayRows(s, 0);
             int fr = Math.Min(s.FrozenRowCount, rows.Count);
             l.ScrollRows = rows.Count - fr;
+            if (topReq.HasValue) { int i = rows.FindIndex(k => k.s == s && k.r >= topReq.Value); vTop = i < 0 ? vTop : Math.Max(0, i - fr); topReq = null; }
             vTop = Math.Max(0, Math.Min(vTop, Math.Max(0, l.ScrollRows - 1)));
             int y = l.ChH;
             foreach (var d in rows.Take(fr).Concat(rows.Skip(fr + vTop))) { if (y >= h) break; d.y = y; y += d.h; l.Rows.Add(d); }
@@ -195,6 +199,7 @@ namespace FarPoint.Win.Spread
             var cols = Enumerable.Range(0, s.ColumnCount).Where(c => s.colAxis.Visible(c) && s.colAxis.Size(c) > 0).ToList();
             int fc = cols.Count(c => c < s.FrozenColumnCount);
             l.ScrollCols = cols.Count - fc;
+            if (leftReq.HasValue) { hLeft = cols.Skip(fc).Count(c => c < leftReq.Value); leftReq = null; }
             hLeft = Math.Max(0, Math.Min(hLeft, Math.Max(0, l.ScrollCols - 1)));
             int x = l.RhW;
             foreach (var c in cols.Take(fc).Concat(cols.Skip(fc + hLeft))) { if (x >= w) break; int cw = (int)s.colAxis.Size(c); l.Cols.Add(new DCol { c = c, x = x, w = cw }); x += cw; }

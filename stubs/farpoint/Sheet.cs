@@ -79,7 +79,7 @@ namespace FarPoint.Win.Spread
             return d[c] = new CellData();
         }
         internal virtual object GetValue(int r, int c) => Data(r, c, false)?.Value;
-        internal virtual void SetValue(int r, int c, object v) { Data(r, c, true).Value = v; sheet?.Invalidate(); }
+        internal virtual void SetValue(int r, int c, object v) { var d = Data(r, c, true); if (d != null) d.Value = v; sheet?.Invalidate(); }
 
         internal object Style(int r, int c, string n)
         {
@@ -389,6 +389,10 @@ namespace FarPoint.Win.Spread.Model
     public enum SortIndicator { None, Ascending, Descending }
     public enum SelectionUnit { Cell, Row, Column }
     public enum SelectionPolicy { Single, Range, MultiRange }
+
+    // One caller names SelectionStyles under Model; a module member there does not clash with the type in FarPoint.Win.Spread.
+    [Microsoft.VisualBasic.CompilerServices.StandardModule]
+    public static class ModelNames { public enum SelectionStyles { None, SelectionColors, SelectionRenderer, Both, ColorStyle } }
     [Flags] public enum IncludeHeaders { None = 0, RowHeadersCustomOnly = 1, ColumnHeadersCustomOnly = 2, BothCustomOnly = 3, RowHeadersAll = 5, ColumnHeadersAll = 6, BothAll = 7 }
 
     public class CellRange

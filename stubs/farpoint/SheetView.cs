@@ -136,7 +136,7 @@ namespace FarPoint.Win.Spread
         public void SetValue(int r, int c, object v) => data.SetValue(r, c, v);
         public string GetText(int r, int c) => data.TextAt(r, c);
         public void SetText(int r, int c, string s) => Cells[r, c].Text = s;
-        public ICellType GetCellType(int r, int c) => data.CellTypeAt(r, c);
+        public ICellType GetCellType(int r, int c) => data.CellTypeAt(r, c) ?? new GeneralCellType();
         public void SetFormula(int r, int c, string f) => Cells[r, c].Formula = f;
         public string GetFormula(int r, int c) => Cells[r, c].Formula;
         public object GetTag(int r, int c) => Cells[r, c].Tag;
@@ -165,7 +165,7 @@ namespace FarPoint.Win.Spread
                 rowAxis.Insert(r, n); SyncRows();
             }
             else rowAxis.Insert(r, n);
-            Invalidate();
+            ClampActive(); Invalidate();
         }
         public void AddUnboundRows(int r, int n) => AddRows(r, n);
         public void RemoveRows(int r, int n)
@@ -246,6 +246,7 @@ namespace FarPoint.Win.Spread
         public void AutoSortColumn(int column) => AutoSortColumn(column, colAxis[column].SortIndicator != SortIndicator.Ascending, true);
         public void AutoSortColumn(int column, bool ascending, bool showIndicator) { SortRows(column, ascending, showIndicator); ColumnHeaderAutoSortIndex = column; }
         public void AutoFilterReset() { }
+        public void AutoFilterReset(int column) { }
         internal static int CompareValues(object a, object b)
         {
             if (a == null || a is DBNull) return b == null || b is DBNull ? 0 : 1;

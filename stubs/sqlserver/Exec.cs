@@ -277,7 +277,7 @@ partial class Session
         }
         NonQuery($"INSERT INTO {ins} SELECT {string.Join(", ", cols.Select(Q))} FROM main.{tab} WHERE rowid IN (SELECT r FROM {rid})");
         var saveRc = RowCount; var saveId = LastIdentity;
-        foreach (var t in trig) FireTrigger(t.sql, realName, ins, del);
+        foreach (var t in trig) FireTrigger(t.sql, realName, ins, del, SetColumns(s));
         RowCount = saveRc; LastIdentity = saveId;
         foreach (var t in new[] { ins, del, rid }) NonQuery("DROP TABLE " + t);
         return count;
@@ -296,11 +296,20 @@ partial class Session
         return found;
     }
 
-    void FireTrigger(string sql, string table, string ins, string del)
+    // The columns UPDATE(col) is true for: an UPDATE's SET list, every column on INSERT, none on DELETE.
+    static HashSet<string> SetColumns(DataModificationStatement s) => s switch
+    {
+        UpdateStatement u => u.UpdateSpecification.SetClauses.OfType<AssignmentSetClause>().Where(a => a.Column != null)
+            .Select(a => a.Column.MultiPartIdentifier.Identifiers.Last().Value).ToHashSet(StringComparer.OrdinalIgnoreCase),
+        DeleteStatement => new HashSet<string>(),
+        _ => null
+    };
+
+    void FireTrigger(string sql, string table, string ins, string del, HashSet<string> updated)
     {
         var def = Parse(sql).Batches[0].Statements[0];
         var body = def is TriggerStatementBody tb ? tb.StatementList.Statements : null;
-        var frame = new Frame(); frame.Alias["inserted"] = ins; frame.Alias["deleted"] = del;
+        var frame = new Frame { Updated = updated }; frame.Alias["inserted"] = ins; frame.Alias["deleted"] = del;
         var save = F; F = frame; inTrigger.Add(table); bool nc = NoCount;
         try { Run(body, false); }
         finally { F = save; inTrigger.Remove(table); NoCount = nc; }
@@ -341,7 +350,7 @@ partial class Session
                     break;
                 }
         }
-        FireTrigger(trigSql, view, ins, del);
+        FireTrigger(trigSql, view, ins, del, SetColumns(s));
         NonQuery("DROP TABLE " + ins); NonQuery("DROP TABLE " + del);
         return count;
     }
@@ -607,6 +616,40 @@ partial class Session
         try { Run(def.StatementList.Statements, false); }
         finally { F = saveF; args = saveArgs; }
         return Fn.Conv(fr.Return, ret);
+    }
+
+    // A table-valued function in FROM: its rows (RETURNS @t TABLE ... or RETURN SELECT ...) put in a temp table.
+    string TableFunction(SchemaObjectFunctionTableReference f)
+    {
+        var text = Scalar<string>("SELECT sql FROM __meta WHERE kind='FN' AND name=@P0", new() { f.SchemaObject.BaseIdentifier.Value });
+        if (text == null || Parse(text).Batches[0].Statements[0] is not FunctionStatementBody def || def.ReturnType is ScalarFunctionReturnType) return null;
+        var vals = f.Parameters.Select(Eval).ToList();
+        var fr = new Frame();
+        for (int k = 0; k < def.Parameters.Count; k++)
+        {
+            var t = TT.Of(TypeStr(def.Parameters[k].DataType));
+            fr.Vars[def.Parameters[k].VariableName.Value] = new Var { Type = t, Value = Fn.Conv(k < vals.Count ? vals[k] : null, t) };
+        }
+        var saveF = F; var saveArgs = args; F = fr;
+        try
+        {
+            var name = "fn_" + def.Name.BaseIdentifier.Value + "_" + Spid + "_" + exprNo++;
+            if (def.ReturnType is TableValuedFunctionReturnType tv)
+            {
+                CreateTable(name, tv.DeclareTableVariableBody.Definition, true);
+                fr.Vars[tv.DeclareTableVariableBody.VariableName.Value] = new Var { Table = "temp." + Q(name) };
+                Run(def.StatementList.Statements, false);
+            }
+            else
+            {
+                args = new(); var hints = new List<TT>(); var names = new List<string>();
+                var rs = Query(Query(((SelectFunctionReturnType)def.ReturnType).SelectStatement.QueryExpression, hints, names), args, names.Contains(null) ? null : hints, names.Contains(null) ? null : names);
+                NonQuery($"CREATE TEMP TABLE {Q(name)} ({string.Join(", ", rs.Names.Select((n, i) => Q(n) + " " + rs.Types[i] + (rs.Types[i].IsStr ? " COLLATE CI" : "")))})");
+                InsertRows("temp." + Q(name), rs);
+            }
+            return "temp." + Q(name);
+        }
+        finally { F = saveF; args = saveArgs; }
     }
 
     public void RegisterSession(SqliteConnection c)

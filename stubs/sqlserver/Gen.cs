@@ -167,7 +167,7 @@ partial class Session
                 }
             case SchemaObjectFunctionTableReference f:
                 {
-                    var tab = Tab(f.SchemaObject); var alias = f.Alias?.Value ?? f.SchemaObject.BaseIdentifier.Value;
+                    var tab = TableFunction(f) ?? Tab(f.SchemaObject); var alias = f.Alias?.Value ?? f.SchemaObject.BaseIdentifier.Value;
                     scope.Add((alias, tab, null)); return tab + " AS " + Q(alias);
                 }
         }
@@ -324,6 +324,7 @@ partial class Session
             case LikePredicate lk:
                 return $"{Expr(lk.FirstExpression)}{(lk.NotDefined ? " NOT" : "")} LIKE {Expr(lk.SecondExpression)}" + (lk.EscapeExpression != null ? " ESCAPE " + Expr(lk.EscapeExpression) : "");
             case ExistsPredicate ex: return "EXISTS (" + Query(ex.Subquery.QueryExpression) + ")";
+            case UpdateCall uc: return F.Updated == null || F.Updated.Contains(uc.Identifier.Value) ? "(1=1)" : "(1=0)";
         }
         throw new SqlError(8000, "Unsupported condition " + b.GetType().Name + ": " + Text(b));
     }

@@ -9,6 +9,7 @@ class Frame
     public Frame Up; // trigger tables and the like are looked up through here only for special names
     public Dictionary<string, string> Alias = new(StringComparer.OrdinalIgnoreCase); // inserted/deleted -> temp table
     public object Return; public bool Returned, Break, Continue;
+    public HashSet<string> Updated; // columns of the statement that fired the trigger (null: all)
 }
 
 partial class Session
@@ -202,6 +203,7 @@ partial class Session
         ErrorNo = num;
         if (!(e is SqlError || e is SqliteException)) Console.Error.WriteLine(e);
         T.Message(true, num, msg, cls);
+        if (Environment.GetEnvironmentVariable("TRACE_ERR") != null) Console.Error.WriteLine("ERR " + num + " " + msg); //TMP
     }
     static (int, string, int) MapSqlite(SqliteException q)
     {

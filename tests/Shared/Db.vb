@@ -44,3 +44,14 @@ Public Module Db
     End Function
 
 End Module
+
+''' <summary>Points a program's own My.Settings connection string at the test database, as its .config would.</summary>
+Public Module ProgramSettings
+
+    Public Sub PointAtTestDatabase(assemblyName As String, Optional settingName As String = "ConnectionString")
+        Dim type = Reflection.Assembly.Load(assemblyName).GetType(assemblyName & ".My.MySettings")
+        Dim settings = DirectCast(type.GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+        settings(settingName) = Db.ConnectionString()
+    End Sub
+
+End Module

@@ -13,20 +13,26 @@ Public Module Dialogs
                      End Sub)
     End Sub
 
-    ''' <summary>Closes every message box the program shows from now on, keeping their texts in the list returned.</summary>
+    Private messages As List(Of String)
+    Private messageTimer As Timer
+
+    ''' <summary>Closes every message box the program shows from now on, keeping their texts in the list returned
+    ''' (a later call starts a new list).</summary>
     Public Function CollectMessages() As List(Of String)
-        Dim seen As New List(Of String)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.GetType().Name <> "MessageBoxForm" Then Continue For
-                                   Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-                                   seen.Add(CStr(field.GetValue(f)))
-                                   f.Close()
-                               Next
-                           End Sub
-        t.Start()
-        Return seen
+        messages = New List(Of String)
+        If messageTimer Is Nothing Then
+            messageTimer = New Timer With {.Interval = 100}
+            AddHandler messageTimer.Tick, Sub()
+                                              For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                                  If f.GetType().Name <> "MessageBoxForm" Then Continue For
+                                                  Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                                                  messages.Add(CStr(field.GetValue(f)))
+                                                  f.Close()
+                                              Next
+                                          End Sub
+            messageTimer.Start()
+        End If
+        Return messages
     End Function
 
     ''' <summary>Runs the action on the top form once a new modal window has opened (on the UI thread).</summary>

@@ -343,11 +343,11 @@ namespace GallaNo.TalsaNex
 			string[] attrCodes = new string[20];
 			int codeCount = 0;
 			int entry = -1;
-			while (AddressConverter.Entries[++entry].Code != '0')
+			while (AddressConverter.Entries[++entry].Letter != '0')
 			{
-				if ((AddressConverter.Entries[entry].Attributes & (int)eAttr) != 0L)
+				if ((AddressConverter.Entries[entry].Flag & (int)eAttr) != 0L)
 				{
-					attrCodes[++codeCount] = AddressConverter.Entries[entry].Code.ToString();
+					attrCodes[++codeCount] = AddressConverter.Entries[entry].Letter.ToString();
 				}
 			}
 			attrCodes[0] = codeCount.ToString();

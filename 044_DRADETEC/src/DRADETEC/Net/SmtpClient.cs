@@ -9,7 +9,7 @@ namespace DRADETEC.Net {
     /// <summary>
     ///  SMTP クライアントを実現します。
     /// </summary>
-    public class SmtpClient : IClient {
+    public partial class SmtpClient : IClient {
         /// <summary>
         ///  ログオン操作。
         /// </summary>

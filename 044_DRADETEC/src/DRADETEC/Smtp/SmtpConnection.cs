@@ -251,9 +251,9 @@ internal class SmtpConnection {
         private void Command_MessageSend(object sender, MessageArgs e) {
             // The log entry is opened before the listeners run and closed after them, so every
             // listener sees the same entry.
-            this.log.AddMessage(e);
+            this.log.Add(e);
             this.OnSent(e);
-            this.log.EndMessage();
+            this.log.NotifyNew();
         }
 
         /// <summary>
@@ -262,9 +262,9 @@ internal class SmtpConnection {
         /// <param name="sender">イベントが発生するオブジェクト。</param>
         /// <param name="e">受信メッセージと受信メッセージが受信エラーかどうか。</param>
         private void Command_MessageReceive(object sender, MessageArgs e) {
-            this.log.AddMessage(e);
+            this.log.Add(e);
             this.OnReceived(e);
-            this.log.EndMessage();
+            this.log.NotifyNew();
         }
     }
 }

@@ -198,7 +198,7 @@ public partial class FilePart : IPart {
 			// The Base64 text is ASCII, so the default charset is only used for the writer.
 			StreamWriter writer = new StreamWriter(stream, System.Text.Encoding.GetEncoding(MailWriter.DefaultCharset));
 
-			string encoded = this.encoder.Encode(this.fileData.Data());
+			string encoded = this.encoder.EncodeToString(this.fileData.Data());
 			writer.WriteLine(encoded);
 
 			writer.Flush();
@@ -218,7 +218,7 @@ public partial class FilePart : IPart {
 				);
 
 				this.headers.Add("Content-Transfer-Encoding",
-					this.encoder.EncodingName
+					this.encoder.HeaderName
 				);
 
 				this.headers.Add("Content-Disposition",
@@ -242,7 +242,7 @@ public partial class FilePart : IPart {
 					);
 
 				this.headers.Add("Content-Transfer-Encoding",
-					this.encoder.EncodingName);
+					this.encoder.HeaderName);
 
 				this.headers.Add("Content-Disposition",
 					"attachment;" + Define.Crlf

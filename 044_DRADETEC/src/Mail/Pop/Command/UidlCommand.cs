@@ -18,5 +18,14 @@ internal class UidlCommand : PopCommand {
             // Null means no listing was received.
             this.uidlText = null;
         }
+
+        public string UidlText {
+            get { return this.uidlText; }
+        }
+
+        protected override void Execute() {
+            this.uidlText = this.SendReceive("UIDL", "\r\n.\r\n");
+            this.Failed = this.Failed || (this.uidlText == null);
+        }
     }
 }

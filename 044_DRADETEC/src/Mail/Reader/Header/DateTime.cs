@@ -1,7 +1,7 @@
 using System;
 using DRADETEC.Reader;
 
-namespace Mail.Reader.Header {
+namespace DRADETEC.Reader.Header {
     /// <summary>
     ///  メールの送信日を取得します。
     /// </summary>

@@ -1,0 +1,7 @@
+namespace DRADETEC.Reader
+{
+	internal partial class StreamSource
+	{
+        public bool Enabled { get; set; }
+    }
+}
