@@ -91,14 +91,14 @@ namespace FarPoint.Win.Spread
         public void SetViewportLeftColumn(int rowViewport, int colViewport, int column) => SetViewportLeftColumn(colViewport, column);
         public void SetViewportTopRow(int viewport, int row) { topReq = row; Invalidate(); }
         public void SetViewportTopRow(int rowViewport, int colViewport, int row) => SetViewportTopRow(rowViewport, row);
-        public int GetViewportTopRow(int viewport) { var l = Layout(); return l.Rows.Skip(Math.Min(ActiveSheet?.FrozenRowCount ?? 0, l.Rows.Count)).FirstOrDefault()?.r ?? 0; }
+        public int GetViewportTopRow(int viewport) { var l = GridLayout(); return l.Rows.Skip(Math.Min(ActiveSheet?.FrozenRowCount ?? 0, l.Rows.Count)).FirstOrDefault()?.r ?? 0; }
         public int GetViewportLeftColumn(int viewport) => FrozenCols() + hLeft;
         public void SetActiveViewport(int rowViewport, int colViewport) { }
         public void SetActiveViewport(int a, int b, int c) { }
         public void ShowRow(int viewport, int row, VerticalPosition pos)
         {
             var s = ActiveSheet; if (s == null) return;
-            Layout();
+            GridLayout();
             int idx = ScrollIndexOf(s, row); if (idx < 0) return;
             int fit = Math.Max(1, FitRows());
             if (pos == VerticalPosition.Top) vTop = idx;
@@ -112,7 +112,7 @@ namespace FarPoint.Win.Spread
         {
             int f = FrozenCols(); if (column < f) return;
             if (pos == HorizontalPosition.Left || column - f < hLeft) hLeft = column - f;
-            else { var l = Layout(); if (!l.Cols.Any(k => k.c == column && k.x + k.w <= l.DataRect.Right)) hLeft = Math.Max(0, column - f); }
+            else { var l = GridLayout(); if (!l.Cols.Any(k => k.c == column && k.x + k.w <= l.DataRect.Right)) hLeft = Math.Max(0, column - f); }
             Invalidate();
         }
         public void ShowActiveCell(VerticalPosition v, HorizontalPosition h)
@@ -124,12 +124,12 @@ namespace FarPoint.Win.Spread
 
         public Rectangle GetCellRectangle(int rowViewport, int colViewport, int row, int column)
         {
-            var l = Layout(); var s = ActiveSheet;
+            var l = GridLayout(); var s = ActiveSheet;
             var dr = l.Rows.FirstOrDefault(k => k.s == s && k.r == row); var dc = l.Cols.FirstOrDefault(k => k.c == column);
             if (dr == null || dc == null) return Rectangle.Empty;
             return new Rectangle(dc.x, dr.y, dc.w, dr.h);
         }
-        public Rectangle GetColumnHeaderRectangle(int viewport, int column) { var r = GetCellRectangle(0, viewport, ActiveSheet?.ActiveRowIndex ?? 0, column); return new Rectangle(r.X, 0, r.Width, Layout().ChH); }
+        public Rectangle GetColumnHeaderRectangle(int viewport, int column) { var r = GetCellRectangle(0, viewport, ActiveSheet?.ActiveRowIndex ?? 0, column); return new Rectangle(r.X, 0, r.Width, GridLayout().ChH); }
 
         // Events
         public event CellClickEventHandler CellClick, CellDoubleClick;
@@ -177,9 +177,9 @@ namespace FarPoint.Win.Spread
             int i = rows.FindIndex(k => k.s == s && k.r == row);
             return i < 0 ? 0 : Math.Max(0, i - fr);
         }
-        int FitRows() => Layout().FitRows;
+        int FitRows() => GridLayout().FitRows;
 
-        internal Lay Layout()
+        internal Lay GridLayout()
         {
             var l = new Lay(); var s = ActiveSheet;
             if (s == null) return l;
@@ -222,7 +222,7 @@ namespace FarPoint.Win.Spread
         protected override void OnPaint(PaintEventArgs pe)
         {
             var g = pe.Graphics; var s = ActiveSheet;
-            var l = Layout();
+            var l = GridLayout();
             if (IsHandleCreated) UpdateScrollBars(l);
             using (var b = new SolidBrush(s?.GrayAreaBackColor ?? SystemColors.ControlDark)) g.FillRectangle(b, ClientRectangle);
             if (s == null) return;
@@ -388,7 +388,7 @@ namespace FarPoint.Win.Spread
         internal class Hit { public Part part; public SheetView s; public int r = -1, c = -1; public Rectangle rect; public int resizeCol = -1; }
         Hit HitTest(int x, int y)
         {
-            var l = Layout(); var s = ActiveSheet; var h = new Hit { s = s };
+            var l = GridLayout(); var s = ActiveSheet; var h = new Hit { s = s };
             if (s == null) return h;
             if (x < l.RhW && y < l.ChH) { h.part = Part.Corner; return h; }
             if (y < l.ChH)
@@ -715,6 +715,7 @@ namespace FarPoint.Win.Spread
                     tb.Multiline = ct.Multiline; tb.WordWrap = ct.WordWrap; tb.ReadOnly = ct.ReadOnly;
                     if (ct.MaxLength > 0) tb.MaxLength = ct.MaxLength;
                     tb.CharacterCasing = ct.CharacterCasing;
+                    tb.DigitsOnly = ct.CharacterSet == FarPoint.Win.Spread.CellType.CharacterSet.Numeric && !(ct is NumberCellType);
                     if (ct is TextCellType tt && tt.PasswordChar != '\0') tb.PasswordChar = tt.PasswordChar;
                 }
                 var ime = s.data.Style(r, c, "ImeMode") as ImeMode?;
@@ -807,7 +808,12 @@ namespace FarPoint.Win.Spread
             public FpSpread Owner;
             protected override bool IsInputKey(Keys k) { switch (k & Keys.KeyCode) { case Keys.Enter: case Keys.Tab: case Keys.Escape: case Keys.Up: case Keys.Down: return true; } return base.IsInputKey(k); }
             protected override void OnKeyDown(KeyEventArgs e) { base.OnKeyDown(e); Owner.EditorKeyDown(this, e); }
-            protected override void OnKeyPress(KeyPressEventArgs e) { if (e.KeyChar == '\r' && !Multiline || e.KeyChar == '\t' || e.KeyChar == (char)27) e.Handled = true; base.OnKeyPress(e); }
+            public bool DigitsOnly;
+            protected override void OnKeyPress(KeyPressEventArgs e)
+            {
+                if (e.KeyChar == '\r' && !Multiline || e.KeyChar == '\t' || e.KeyChar == (char)27 || DigitsOnly && !char.IsControl(e.KeyChar) && !char.IsDigit(e.KeyChar)) e.Handled = true;
+                base.OnKeyPress(e);
+            }
         }
         class EditCombo : FpCombo
         {
