@@ -372,7 +372,7 @@ partial class Session
                     if (File.Exists(path)) File.Delete(path);
                     using (var src = new SqliteConnection($"Data Source={Program.DbFile(db)};Pooling=False"))
                     using (var dst = new SqliteConnection($"Data Source={path};Pooling=False"))
-                    { src.Open(); dst.Open(); src.BackupDatabase(dst); }
+                    { src.Open(); dst.Open(); Raw(src, "PRAGMA busy_timeout=60000"); Raw(dst, "PRAGMA busy_timeout=60000"); src.BackupDatabase(dst); }
                     Print($"BACKUP DATABASE successfully processed.");
                     break;
                 }
@@ -385,7 +385,7 @@ partial class Session
                     var target = Program.FindDb(name) ?? name;
                     using (var src = new SqliteConnection($"Data Source={path};Pooling=False"))
                     using (var dst = new SqliteConnection($"Data Source={Program.DbFile(target)};Pooling=False"))
-                    { src.Open(); dst.Open(); src.BackupDatabase(dst); }
+                    { src.Open(); dst.Open(); Raw(src, "PRAGMA busy_timeout=60000"); Raw(dst, "PRAGMA busy_timeout=60000"); src.BackupDatabase(dst); }
                     if (target.Equals(DbName, StringComparison.OrdinalIgnoreCase)) Open(target);
                     Print("RESTORE DATABASE successfully processed.");
                     break;

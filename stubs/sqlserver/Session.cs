@@ -203,7 +203,6 @@ partial class Session
         ErrorNo = num;
         if (!(e is SqlError || e is SqliteException)) Console.Error.WriteLine(e);
         T.Message(true, num, msg, cls);
-        if (Environment.GetEnvironmentVariable("TRACE_ERR") != null) Console.Error.WriteLine("ERR " + num + " " + msg); //TMP
     }
     static (int, string, int) MapSqlite(SqliteException q)
     {
