@@ -50,7 +50,7 @@ CREATE TABLE [dbo].[m_company] (
 	[company_yubinaccount_name2] nvarchar(30) NULL,
 	[company_yubinaccount_no2] nvarchar(12) NULL,
 	[autoimport] nchar(1) NULL,
-	[autoimport_time] datetime NULL,
+	[autoimport_time] int NULL,
 	[amazon_filepath] nvarchar(255) NULL,
 	[sellerId] nvarchar(50) NULL,
 	[marketplaceId] nvarchar(50) NULL,
@@ -693,6 +693,7 @@ CREATE TABLE [dbo].[ZIP] (
 	[ken] nvarchar(10) NULL,
 	[zip] nvarchar(7) NULL,
 	[city] nvarchar(50) NULL,
-	[town] nvarchar(100) NULL
+	[town] nvarchar(100) NULL,
+	[address1] nvarchar(200) NULL
 )
 GO

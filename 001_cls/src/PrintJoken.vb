@@ -16,6 +16,13 @@ Public Class Cls_PrintJoken : Implements IDisposable
         IraiPrint = 0    '依頼された項目を印刷
         NonPrint = 2     '依頼された項目は印刷しない
         TakuhaiPrint = 1 '宅配項目のみ印刷
+        Buy = 3
+        Syohin = 4
+        ' The names 026 and 021 write for the same choices
+        IraiOnly = 0
+        Print = 1
+        PrintOn = 1
+        PrintHittyaku = 2
     End Enum
 
     ''' <summary>
@@ -26,6 +33,11 @@ Public Class Cls_PrintJoken : Implements IDisposable
         OkuriOnly = 1
         KogutiOnly = 2
         OkuriKogutiBoth = 3
+        ' The names 026 and 031 write for the same choices
+        PrintOnly = 1
+        PrintKoguti = 2
+        小口 = 2
+        Print_and_Koguti = 3
     End Enum
 
     ''' <summary>

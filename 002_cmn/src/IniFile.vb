@@ -48,12 +48,12 @@ Public Class IniFile
     End Function
 
     ''' <summary>The value of key in section, or "" when the file, section or key is missing.</summary>
-    Public Shared Function ReadValue(ByVal path As String, ByVal section As String, ByVal key As String) As String
-        If Not File.Exists(path) Then Return ""
+    Public Shared Function ReadValue(ByVal path As String, ByVal section As String, ByVal key As String, Optional ByVal missing As String = "") As String
+        If Not File.Exists(path) Then Return missing
         For Each k As IniKey In New IniFile(path, False).GetKeys(section)
             If Not k.iscommented AndAlso String.Equals(k.Name, key, StringComparison.OrdinalIgnoreCase) Then Return k.value
         Next
-        Return ""
+        Return missing
     End Function
 
     ''' <summary>Sets key in section to value: the key line is replaced, or added at the end of the section, or a new section is added at the end.</summary>

@@ -8,7 +8,8 @@ Public Module cmnModule
     ' The kinds of BlankCheckValue, under every name the parts write them: a string kind gives "" for a
     ' blank value, a numeric kind 0. The literals 0 (string), 2 and 3 (numeric) are accepted as well.
     Public Enum TypeSKind
-        ' string kinds: "" when blank
+        ' string kinds: "" when blank (StrS too: kihon's category grid needs "" for a blank cell)
+        StrS = 0
         _String = 0
         asString = 0
         [Char] = 0
@@ -123,7 +124,6 @@ Public Module cmnModule
         S_Num = 2
         S_number = 2
         Sinteger = 2
-        StrS = 2
         Suu = 2
         TCur = 2
         TInt = 2
@@ -179,9 +179,9 @@ Public Module cmnModule
         Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "takuhai.ini")
     End Function
 
-    ''' <summary>Reads key of section from takuhai.ini into value ("" when the key or the file is missing).</summary>
+    ''' <summary>Reads key of section from takuhai.ini into value; a missing key leaves value as the caller seeded it.</summary>
     Public Sub GetIniFile(ByVal section As String, ByVal key As String, ByRef value As String)
-        value = IniFile.ReadValue(IniPath(), section, key)
+        value = IniFile.ReadValue(IniPath(), section, key, value)
     End Sub
 
     ''' <summary>Writes key of section into takuhai.ini, adding the section or key when missing.</summary>

@@ -20,7 +20,7 @@ Public Module cmnModule
     End Function
 
     Public Sub GetIniFile(ByVal inipath As String, ByVal section As String, ByVal key As String, ByRef value As String)
-        value = Global.cmn.IniFile.ReadValue(inipath, section, key)
+        value = Global.cmn.IniFile.ReadValue(inipath, section, key, value)
     End Sub
 
     Public Sub SetIniFile(ByVal inipath As String, ByVal section As String, ByVal key As String, ByVal value As String)

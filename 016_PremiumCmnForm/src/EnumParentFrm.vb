@@ -6,4 +6,6 @@ Public Enum EnumParentFrm
     Customer = 0
     ''' <summary>受付</summary>
     Uketuke = 1
+    ''' <summary>注文書</summary>
+    Chumonsyo = 2
 End Enum

@@ -5,34 +5,34 @@ Imports cmn.cmnModule
 Imports cmn.modMSSSql
 Imports DENPRINT
 
-Public Class mod_den
+Public Module mod_den
 
-    Public Shared PrintSampledata As Drawing.Printing.PrintDocument
+    Public PrintSampledata As Drawing.Printing.PrintDocument
 
-    Public Shared DmFont1 As Font
-    Public Shared DmFont2 As Font
-    Public Shared DmFont3 As Font
-    Public Shared DmFont4 As Font
+    Public DmFont1 As Font
+    Public DmFont2 As Font
+    Public DmFont3 As Font
+    Public DmFont4 As Font
 
-    Public Shared DmTitle1 As String
-    Public Shared DmTitle2 As String
-    Public Shared DmTitle3 As String
-    Public Shared DmTitle4 As String
+    Public DmTitle1 As String
+    Public DmTitle2 As String
+    Public DmTitle3 As String
+    Public DmTitle4 As String
 
-    Public Shared Dmy As Decimal
-    Public Shared Dmx As Decimal
-    Public Shared DmYmargin As Decimal
-    Public Shared DmYmargin2 As Decimal
-    Public Shared DmYmargin3 As Decimal
-    Public Shared takuhaikanrisya_kanji_flg As Boolean = False
+    Public Dmy As Decimal
+    Public Dmx As Decimal
+    Public DmYmargin As Decimal
+    Public DmYmargin2 As Decimal
+    Public DmYmargin3 As Decimal
+    Public takuhaikanrisya_kanji_flg As Boolean = False
 
-    Public Shared OriginalAdd As String = ""
-    Public Shared CustBarcodeFlg As Boolean = False
-    Public Shared YokogakiFlg As Boolean = False
-    Public Shared FixmodeFlg As Boolean = False
-    Public Shared DMPRINTFLG As Boolean = False
+    Public OriginalAdd As String = ""
+    Public CustBarcodeFlg As Boolean = False
+    Public YokogakiFlg As Boolean = False
+    Public FixmodeFlg As Boolean = False
+    Public DMPRINTFLG As Boolean = False
 
-    Public Shared Function f_get_print_exe(ByVal dentype As String, ByVal niuke As str_print, ByVal irai As str_print, ByVal syohin As str_syohin_print, ByVal maisu As Decimal, ByVal hasovisi As Boolean, ByVal previewflg As Boolean, ByVal compcd As String, Optional ByVal joken As cls.Cls_PrintJoken = Nothing, Optional ByRef con As OleDb.OleDbConnection = Nothing, Optional ByRef tx As OleDb.OleDbTransaction = Nothing) As String
+    Public Function f_get_print_exe(ByVal dentype As String, ByVal niuke As str_print, ByVal irai As str_print, ByVal syohin As str_syohin_print, ByVal maisu As Decimal, ByVal hasovisi As Boolean, ByVal previewflg As Boolean, ByVal compcd As String, Optional ByVal joken As cls.Cls_PrintJoken = Nothing, Optional ByRef con As OleDb.OleDbConnection = Nothing, Optional ByRef tx As OleDb.OleDbTransaction = Nothing) As String
         Dim sql As String
         Dim x As Decimal
         Dim y As Decimal
@@ -1710,12 +1710,12 @@ Public Class mod_den
 
     End Function
 
-    Private Shared Function SqlStr(ByVal value As String) As String
+    Private Function SqlStr(ByVal value As String) As String
         If value Is Nothing Then Return ""
         Return value.Replace("'", "''")
     End Function
 
-    Private Shared Function SqlNum(ByVal value As String) As String
+    Private Function SqlNum(ByVal value As String) As String
         Return Decimal.Parse(value, System.Globalization.NumberStyles.Number, System.Globalization.CultureInfo.InvariantCulture).ToString(System.Globalization.CultureInfo.InvariantCulture)
     End Function
-End Class
+End Module

@@ -35,7 +35,7 @@ Public Class Frm_kazoku_combi
     Private Sub Frm_kazoku_combi_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' gs_zoom decides whether controls scale with the form size.
-        If gs_zoom = True Then
+        If ClsGloval.gs_zoom = True Then
             GcResize1.AllowResize = True
         Else
             GcResize1.AllowResize = False
@@ -151,7 +151,7 @@ Public Class Frm_kazoku_combi
         strSQL = strSQL & "Customer_add2, Customer_add3, Customer_tel, Customer_fax, Customer_kana, send_flg, " & vbCrLf
         strSQL = strSQL & "receive_flg, seikyu_flg, cust_memo, cust_bunrui, keisyo FROM Customer " & vbCrLf
         ' Only customers with non_search_flg '0' in the logged-in company are listed.
-        strSQL = strSQL & "WHERE ( company_cd = '" & gs_company & "' ) and ( non_search_flg = '0' ) and " & vbCrLf
+        strSQL = strSQL & "WHERE ( company_cd = '" & ClsGloval.gs_company & "' ) and ( non_search_flg = '0' ) and " & vbCrLf
         ' The current customer is left out of the list so it cannot be ticked as its own family
         ' member.
         strSQL = strSQL & "( Customer_id <> " & il_custid_.ToString & " ) " & vbCrLf
@@ -345,7 +345,7 @@ Public Class Frm_kazoku_combi
                 strMaeParm(1) = "@customer_id"
                 strAtoParm(1) = ll_custid.ToString
                 strMaeParm(2) = "@company_cd"
-                strAtoParm(2) = gs_company
+                strAtoParm(2) = ClsGloval.gs_company
 
                 ' A failed update stops the loop. Rows written before it keep the new code, and
                 ' the current customer is not updated.
@@ -380,7 +380,7 @@ Public Class Frm_kazoku_combi
             strMaeParm(1) = "@customer_id"
             strAtoParm(1) = il_custid_.ToString
             strMaeParm(2) = "@company_cd"
-            strAtoParm(2) = gs_company
+            strAtoParm(2) = ClsGloval.gs_company
 
             If ParmExecute(sql, strMaeParm, strAtoParm, True) = False Then
                 Exit Sub
@@ -834,7 +834,7 @@ Public Class Frm_kazoku_combi
 
         'データーセット取得
         strSQL = "Select cust_bunrui From m_cust_bunrui " & vbCrLf
-        strSQL = strSQL & "Where company_cd = '" & gs_company & "'" & " Order By searchcd, cust_bunrui"
+        strSQL = strSQL & "Where company_cd = '" & ClsGloval.gs_company & "'" & " Order By searchcd, cust_bunrui"
 
         If MySqlSelect(strSQL, ds, True) <> True Then Exit Sub
 
@@ -903,7 +903,7 @@ Public Class Frm_kazoku_combi
 
         'データーセット取得
         strSQL = "Select cust_bunrui2 From m_cust_bunrui2 " & vbCrLf
-        strSQL = strSQL & "Where company_cd = '" & gs_company & "'" & " Order By searchcd, cust_bunrui2"
+        strSQL = strSQL & "Where company_cd = '" & ClsGloval.gs_company & "'" & " Order By searchcd, cust_bunrui2"
 
         If MySqlSelect(strSQL, ds, True) <> True Then Exit Sub
 

@@ -42,7 +42,7 @@ Public Class Frm_todoke_combi
     Private Sub Frm_todoke_combi_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         'フォーム全体のリサイズ
-        If gs_zoom Then
+        If ClsGloval.gs_zoom Then
             GcResize1.AllowResize = True
         Else
             GcResize1.AllowResize = False
@@ -185,8 +185,8 @@ Public Class Frm_todoke_combi
             ' fills Combination.company_cd in the subquery, the second fills Customer's
             ' company_cd, and lst_param follows in the order its ? marks appear in ls_where.
             ' ls_where2 takes no parameters, so adding a ? anywhere earlier shifts every binding.
-            cm.Parameters.AddWithValue("@p" & cm.Parameters.Count.ToString(), If(gs_company, ""))
-            cm.Parameters.AddWithValue("@p" & cm.Parameters.Count.ToString(), If(gs_company, ""))
+            cm.Parameters.AddWithValue("@p" & cm.Parameters.Count.ToString(), If(ClsGloval.gs_company, ""))
+            cm.Parameters.AddWithValue("@p" & cm.Parameters.Count.ToString(), If(ClsGloval.gs_company, ""))
             For Each ls_param As String In lst_param
                 cm.Parameters.AddWithValue("@p" & cm.Parameters.Count.ToString(), ls_param)
             Next
@@ -350,7 +350,7 @@ Public Class Frm_todoke_combi
                 str_start(1) = "@Todoke_id"
                 str_end(1) = ll_dbcd.ToString()
                 str_start(2) = "@company_cd"
-                str_end(2) = gs_company
+                str_end(2) = ClsGloval.gs_company
                 ' str_start and str_end are paired by index, and that order must match the ?
                 ' placeholders in ls_sql.
                 If ParmExecute(ls_sql, str_start, str_end, True) = False Then
@@ -366,7 +366,7 @@ Public Class Frm_todoke_combi
                 str_start(1) = "@customer_id"
                 str_end(1) = ll_dbcd.ToString()
                 str_start(2) = "@company_cd"
-                str_end(2) = gs_company
+                str_end(2) = ClsGloval.gs_company
                 If ParmExecute(ls_sql, str_start, str_end, True) = False Then
                     Exit Sub
                 End If
@@ -800,7 +800,7 @@ Public Class Frm_todoke_combi
 
         '顧客分類マスターの検索
         ls_Select = "Select cust_bunrui From m_cust_bunrui " & vbCrLf
-        ls_Select += "Where company_cd = '" & gs_company & "' Order By searchcd, cust_bunrui"
+        ls_Select += "Where company_cd = '" & ClsGloval.gs_company & "' Order By searchcd, cust_bunrui"
 
         If MySqlSelect(ls_Select, idst_adodata, True) = False Then  '顧客分類を取得
             Exit Sub
@@ -874,7 +874,7 @@ Public Class Frm_todoke_combi
 
         '顧客分類2マスターの検索
         ls_Select = "Select cust_bunrui2 From m_cust_bunrui2 " & vbCrLf
-        ls_Select += "Where company_cd = '" & gs_company & "' Order By searchcd, cust_bunrui2"
+        ls_Select += "Where company_cd = '" & ClsGloval.gs_company & "' Order By searchcd, cust_bunrui2"
 
         If MySqlSelect(ls_Select, idst_adodata, True) = False Then  '顧客分類を取得
             Exit Sub

@@ -1671,4 +1671,12 @@ Partial Public Class Cpt_A4_laser_422
 
 
     End Sub
+    ''' <summary>
+    ''' Draws one page of this layout from the rows of a class that shares it.
+    ''' </summary>
+    Friend Sub DrawPageOf(ByVal rows As DataSet, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+        ds = rows
+        pd_PrintPage(pd, e)
+    End Sub
+
 End Class

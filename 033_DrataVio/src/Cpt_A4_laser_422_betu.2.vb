@@ -533,7 +533,7 @@ Partial Public Class Cpt_A4_laser_422_betu
                     ' (times 10) and adds leftmargin and topmargin itself. With the base point
                     ' -0.2 and a leftmargin of 5, this barcode starts at -2 + 5 + 12 = 15 mm from
                     ' the left.
-                    e.Graphics.DrawImage(metafile_bar1, ((pos_x * 10) + leftmargin) + 12, pos_y * 10 + 83.2 + topmargin, 62, 12.2)
+                    e.Graphics.DrawImage(metafile_bar1, ((pos_x * 10) + leftmargin) + 12, pos_y * 10 + 83.2F + topmargin, 62, 12.2F)
 
                 End If
 
@@ -853,7 +853,7 @@ Partial Public Class Cpt_A4_laser_422_betu
                     bar1.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(62, 12.2)
                     metafile_bar1 = bar1.CreateMetafile
                     ' 12 + 71 places this barcode 71 mm right of the one in area 1.
-                    e.Graphics.DrawImage(metafile_bar1, ((pos_x * 10) + leftmargin) + 12 + 71, pos_y * 10 + 83.2 + topmargin, 62, 12.2)
+                    e.Graphics.DrawImage(metafile_bar1, ((pos_x * 10) + leftmargin) + 12 + 71, pos_y * 10 + 83.2F + topmargin, 62, 12.2F)
 
                 End If
 
@@ -1337,7 +1337,7 @@ Partial Public Class Cpt_A4_laser_422_betu
                     bar1.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(62, 12.2)
                     metafile_bar1 = bar1.CreateMetafile
                     ' Payment slip copy of the tracking barcode, 86 mm right and 153 mm down.
-                    e.Graphics.DrawImage(metafile_bar1, ((pos_x * 10) + leftmargin) + 86, pos_y * 10 + 153 + topmargin, 62, 12.2)
+                    e.Graphics.DrawImage(metafile_bar1, ((pos_x * 10) + leftmargin) + 86, pos_y * 10 + 153 + topmargin, 62, 12.2F)
 
                 End If
 
@@ -1961,7 +1961,7 @@ Partial Public Class Cpt_A4_laser_422_betu
                     bar1.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(62, 12.2)
                     metafile_bar1 = bar1.CreateMetafile
                     ' Same tracking barcode as in area 1, drawn 141 mm right and 266 mm down.
-                    e.Graphics.DrawImage(metafile_bar1, ((pos_x * 10) + leftmargin) + 141, pos_y * 10 + 266 + topmargin, 62, 12.2)
+                    e.Graphics.DrawImage(metafile_bar1, ((pos_x * 10) + leftmargin) + 141, pos_y * 10 + 266 + topmargin, 62, 12.2F)
 
                 End If
 

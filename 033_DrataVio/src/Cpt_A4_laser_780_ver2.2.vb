@@ -10,7 +10,7 @@ Partial Public Class Cpt_A4_laser_780_ver2
     ''' pagePreViewFlg and pageStartKey carry state from one call to the next and from one run
     ''' to the next. Each page therefore depends on how the previous call left them.
     ''' </summary>
-    Private Sub pd_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
+    Private Sub pd_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles pd.PrintPage
         Dim i As Integer
         Dim pageidx As Integer
         Dim myRow As DataRow
@@ -1163,6 +1163,15 @@ Partial Public Class Cpt_A4_laser_780_ver2
             pagePreViewFlg = False
             printStart = True
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Draws one page of this layout from the rows and overlay items of a class that shares it.
+    ''' </summary>
+    Friend Sub DrawPageOf(ByVal rows As DataSet, ByVal fix As List(Of String()), ByVal e As PrintPageEventArgs)
+        ds = rows
+        fixprintdata = fix
+        pd_PrintPage(pd, e)
     End Sub
 
 End Class

@@ -1501,4 +1501,12 @@ Public Class Cpt_A4_laser_782
         End If
     End Sub
 
+    ''' <summary>
+    ''' Draws one page of this layout from the rows of a class that shares it.
+    ''' </summary>
+    Friend Sub DrawPageOf(ByVal rows As DataSet, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+        ds = rows
+        pd_PrintPage(pd, e)
+    End Sub
+
 End Class

@@ -410,7 +410,7 @@ Public Class Cpt_A5_inkjet
                 End Select
                 ' The two lower panels start 95 mm below the frame top and are 53 mm high, so they
                 ' end at 148 mm, the bottom of the frame.
-                e.Graphics.DrawImage(My.Resources.FrameIrainushiHikaeInkJet, line_x * 10 + leftmargin + 5.05F, line_y * 10 + topmargin - 4 + 95, 99.5, 53)
+                e.Graphics.DrawImage(My.Resources.FrameIrainushiHikaeInkJet, line_x * 10 + leftmargin + 5.05F, line_y * 10 + topmargin - 4 + 95, 99.5F, 53)
                 e.Graphics.DrawImage(My.Resources.FrameShukkaMotoInfoRightInkJet, line_x * 10 + leftmargin + 105.7F, line_y * 10 + topmargin - 4 + 95, 102, 53)
                 ' An empty company_name falls back to daihyo_name.
                 If BlankCheckValue(dr("company_name"), TypeS.Str).ToString <> "" Then
@@ -432,7 +432,7 @@ Public Class Cpt_A5_inkjet
                     Case Else
                         e.Graphics.DrawImage(My.Resources.FrameHatsuInkJetPrint, line_x * 10 + leftmargin, line_y * 10 + topmargin - 4, 210, 148)
                 End Select
-                e.Graphics.DrawImage(My.Resources.FrameIrainushiHikaeInkJet, line_x * 10 + leftmargin + 5.05F, line_y * 10 + topmargin - 4 + 95, 99.5, 53)
+                e.Graphics.DrawImage(My.Resources.FrameIrainushiHikaeInkJet, line_x * 10 + leftmargin + 5.05F, line_y * 10 + topmargin - 4 + 95, 99.5F, 53)
 
                 ' The slip needs a toiawase value. With kakunin "on" and an empty toiawase, the
                 ' lower right area stays empty, because the recipient copy frame is only drawn

@@ -387,7 +387,7 @@ Public Class Cpt_A5_inkjet_collect_a4
 
                     ' The sender copy overlay sits 95 mm below the frame top and 5.05 mm right of
                     ' it, and covers 99.5 x 53 mm.
-                    e.Graphics.DrawImage(My.Resources.FrameIrainushiHikaeInkJet, Convert.ToSingle((posX2 * 10) + leftmargin) + 5.05F, Convert.ToSingle((posY2 * 10) + topmargin - 4 + 95), 99.5, 53)
+                    e.Graphics.DrawImage(My.Resources.FrameIrainushiHikaeInkJet, Convert.ToSingle((posX2 * 10) + leftmargin) + 5.05F, Convert.ToSingle((posY2 * 10) + topmargin - 4 + 95), 99.5F, 53)
 
                     '振分表示-ラベル
                     Dim siwake_cd As String

@@ -17,6 +17,7 @@ Public Class Cpt_A5_inkjet_collect_a4_new
     Public key As Integer
     Public il_page As Integer
     Public il_totalpage As Integer
+    Protected labelsPerPage As Integer = 2
     Public ag_status As Boolean = True
     ''' <summary>
     ''' Row index at which each page starts, one entry per page in page order. Entry 0 is page 1.
@@ -352,7 +353,7 @@ Public Class Cpt_A5_inkjet_collect_a4_new
         Dim il_maxyoko As Integer
         Dim jj As Integer
 
-        il_maxyoko = 2
+        il_maxyoko = labelsPerPage
 
         x = lnYohaku
         y = lnYoko

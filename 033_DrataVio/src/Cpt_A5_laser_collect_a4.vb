@@ -331,9 +331,9 @@ Public Class Cpt_A5_laser_collect_a4
                 e.Graphics.DrawImage(My.Resources.FrameCollectLaserPrint_v2, (x * 10) + leftmargin, y * 10 + topmargin - 4, 210, 148)
 
                 '依頼主控え
-                e.Graphics.DrawImage(My.Resources.FrameIrainushiHikaeLaser, (x * 10) + leftmargin + 10, y * 10 + topmargin - 4 + 95, 99.5, 48)
+                e.Graphics.DrawImage(My.Resources.FrameIrainushiHikaeLaser, (x * 10) + leftmargin + 10, y * 10 + topmargin - 4 + 95, 99.5F, 48)
                 '黒猫ロゴ
-                e.Graphics.DrawImage(My.Resources.FreeAreaCollectLogo, (x * 10) + leftmargin + 10 + 31.5, y * 10 + topmargin - 4 + 95, 9, 4)
+                e.Graphics.DrawImage(My.Resources.FreeAreaCollectLogo, (x * 10) + leftmargin + 10 + 31.5F, y * 10 + topmargin - 4 + 95, 9, 4)
 
                 'サービスコード
                 Dim SeriveCode As String
@@ -362,7 +362,7 @@ Public Class Cpt_A5_laser_collect_a4
                         bar.Value = "0" & SeriveCode & "0"
                     End If
                     Dim bitmap As Image = bar.CreateMetafile()
-                    e.Graphics.DrawImage(bitmap, (x * 10) + leftmargin + 9, y * 10 + topmargin - 0.8D, 44, 12.3)
+                    e.Graphics.DrawImage(bitmap, (x * 10) + leftmargin + 9, y * 10 + topmargin - 0.8D, 44, 12.3F)
 
                     Dim d1 As String = SeriveCode.Substring(0, 2)
                     Dim d2 As String = SeriveCode.Substring(2, 2)

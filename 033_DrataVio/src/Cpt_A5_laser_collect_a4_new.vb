@@ -413,8 +413,8 @@ Public Class Cpt_A5_laser_collect_a4_new
             If Not (ink_page > lin) Then
                 e.Graphics.DrawImage(My.Resources.FrameCollectLaserPrint_v2_new, CType(((x_cls * 10) + leftmargin), Single), CType(((y_cls * 10) + topmargin - 4), Single), 210, 148)
 
-                e.Graphics.DrawImage(My.Resources.FrameIrainushiHikaeLaser, CType(((x_cls * 10) + leftmargin + 10), Single), CType(((y_cls * 10) + topmargin - 4 + 95), Single), 99.5, 48)
-                e.Graphics.DrawImage(My.Resources.FreeAreaCollectLogo, CType(((x_cls * 10) + leftmargin + 10), Single) + 31.5, CType(((y_cls * 10) + topmargin - 4 + 95), Single), 9, 4)
+                e.Graphics.DrawImage(My.Resources.FrameIrainushiHikaeLaser, CType(((x_cls * 10) + leftmargin + 10), Single), CType(((y_cls * 10) + topmargin - 4 + 95), Single), 99.5F, 48)
+                e.Graphics.DrawImage(My.Resources.FreeAreaCollectLogo, CType(((x_cls * 10) + leftmargin + 10), Single) + 31.5F, CType(((y_cls * 10) + topmargin - 4 + 95), Single), 9, 4)
 
                 ' siwake_cd needs at least 7 characters, since characters 2 to 7 are used. For
                 ' example, '9993999' gives '993999'.

@@ -673,7 +673,7 @@ Public Class Cpt_A5_laser_time_a4
 
             '個口枠ONLY横
             If Convert.ToDecimal(r("maisu")) > 1 Then
-                e.Graphics.DrawImage(My.Resources.KoguchiwakuHaitatsuLaser, Convert.ToSingle(tmpleft * 10 + leftmargin + 10) + (163 / 2), Convert.ToSingle(tmptop2 * 10 + topmargin) + 47, 181 / 10, 75 / 10)
+                e.Graphics.DrawImage(My.Resources.KoguchiwakuHaitatsuLaser, Convert.ToSingle(tmpleft * 10 + leftmargin + 10) + (163 / 2F), Convert.ToSingle(tmptop2 * 10 + topmargin) + 47, 181 / 10F, 75 / 10F)
             End If
 
             '出荷日
@@ -868,7 +868,7 @@ Public Class Cpt_A5_laser_time_a4
             End If
             '個口
             If Convert.ToDecimal(r("maisu")) > 1 Then
-                e.Graphics.DrawImage(My.Resources.KoguchiwakuChofuLaser, Convert.ToSingle(tmpleft * 10 + leftmargin) + (356 / 2), Convert.ToSingle(tmptop2 * 10 + topmargin + 57), 220 / 10, 150 / 10)
+                e.Graphics.DrawImage(My.Resources.KoguchiwakuChofuLaser, Convert.ToSingle(tmpleft * 10 + leftmargin) + (356 / 2F), Convert.ToSingle(tmptop2 * 10 + topmargin + 57), 220 / 10F, 150 / 10F)
             End If
 
             '摘要

@@ -282,7 +282,7 @@ Public Class Cpt_inkjet
                 ' The image is drawn 30 x 12.3 mm, wider than the 23 mm BarSize. With curr_top at
                 ' 0.5 the top edge sits at 5 mm (0.5 * 10 + 1 - 1) plus topmargin, and the left
                 ' edge at 1 mm plus leftmargin.
-                e.Graphics.DrawImage(imgx, CType(curr_left * 10 + 1 + leftmargin, Single), CType(curr_top * 10 + 1 + topmargin, Single) - 1, 30, 12.3)
+                e.Graphics.DrawImage(imgx, CType(curr_left * 10 + 1 + leftmargin, Single), CType(curr_top * 10 + 1 + topmargin, Single) - 1, 30, 12.3F)
                 '頭２桁
                 Dim wsiwake_1 As String = wsiwake.Substring(0, 2)
                 Dim wsiwake_2 As String = wsiwake.Substring(2, 2)

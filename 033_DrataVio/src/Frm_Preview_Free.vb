@@ -87,36 +87,36 @@ Public Class Frm_Preview_Free
             Case "A4_laser"     '普通紙
                 obj = New Cpt_A4_laser
                 obj.pd.DefaultPageSettings.Landscape = True
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "inkjet"     'インクジェット
                 obj = New Cpt_inkjet
                 obj.pd.DefaultPageSettings.Landscape = False
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "A4_laser_hikae"      '控え
                 obj = New Cpt_A4_laser_hikae
 
                 obj.pd.DefaultPageSettings.Landscape = True
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "A4_laser_780"      'B5
                 obj = New Cpt_A4_laser_780_ver2
                 obj.pd.DefaultPageSettings.Landscape = True
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "A4_laser_782"     'write
                 obj = New Cpt_A4_laser_782_ver2
                 obj.pd.DefaultPageSettings.Landscape = True
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "laser_collect_hikae"     'ｗ集約
                 obj = New Cpt_laser_collect_hikae
                 obj.pd.DefaultPageSettings.Landscape = False
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "laser_collect"     'ｗ集約
                 obj = New Cpt_laser_collect
                 obj.pd.DefaultPageSettings.Landscape = False
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "inkjet_collect"     'インク集約
                 obj = New Cpt_inkjet_collect
                 obj.pd.DefaultPageSettings.Landscape = False
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "A4_laser_422_gono"   'B5
                 ' When brabevik.dll is next to the executable, the brabevik variant is used, and
                 ' the orientation is left as that class sets it.
@@ -126,17 +126,17 @@ Public Class Frm_Preview_Free
                     obj = New Cpt_A4_laser_422
                     obj.pd.DefaultPageSettings.Landscape = False
                 End If
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "A4_laser_422_betu"   'B5
                 obj = New Cpt_A4_laser_422_betu
                 obj.pd.DefaultPageSettings.Landscape = False
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "A4_laser_782_tenponasi"  'write
                 ' This is the same class as A4_laser_782, with tenpoflg turned off.
                 obj = New Cpt_A4_laser_782_ver2
                 obj.tenpoflg = False
                 obj.pd.DefaultPageSettings.Landscape = True
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "A4_laser_780_hikae"   'B5
                 If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\brabevik.dll") = True Then
                     obj = New Cpt_A4_laser_780_ver2_hikae_brabevik
@@ -144,7 +144,7 @@ Public Class Frm_Preview_Free
                     obj = New Cpt_A4_laser_780_ver2_hikae
                     obj.pd.DefaultPageSettings.Landscape = True
                 End If
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "A5_laser"
                 If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\brabevik.dll") = True Then
                     obj = New Cpt_A5_laser_brabevik
@@ -160,7 +160,7 @@ Public Class Frm_Preview_Free
                     End If
                 End If
 
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "A5_laser_collect"
                 If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\brabevik.dll") = True Then
                     obj = New Cpt_A5_laser_collect_brabevik
@@ -187,7 +187,7 @@ Public Class Frm_Preview_Free
                     End If
                 End If
 
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
 
             Case "A5_laser_collect_new"
                 If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\b2w.dll") = True Then
@@ -197,29 +197,29 @@ Public Class Frm_Preview_Free
                     obj = New Cpt_A5_laser_collect_new
                     obj.pd.DefaultPageSettings.Landscape = True
                 End If
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "A5_inkjet_collect"
                 obj = New Cpt_A5_inkjet_collect
                 obj.pd.DefaultPageSettings.Landscape = True
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "A5_inkjet_collect_new"
                 obj = New Cpt_A5_inkjet_collect_new
                 obj.pd.DefaultPageSettings.Landscape = True
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "A5_laser_inkjet"
                 obj = New Cpt_A5_inkjet
                 obj.pd.DefaultPageSettings.Landscape = True
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "A4_laser_747"  'b2w
                 obj = New Cpt_A4_laser_747
                 obj.pd.DefaultPageSettings.Landscape = False
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "A4_laser_748"  'b2w
                 ' A4_laser_748 uses the same class as A4_laser_747. The two differ only in
                 ' orientation here and in mode748, which ue_query sets.
                 obj = New Cpt_A4_laser_747
                 obj.pd.DefaultPageSettings.Landscape = True
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "A4_yupacket"  'ゆうパケット
                 Dim clsLabel As New LabelInfo
                 SetLabelInfo()
@@ -234,24 +234,24 @@ Public Class Frm_Preview_Free
                 obj = New Cpt_label_yupacket
                 obj.pd.DefaultPageSettings.Landscape = False
                 obj.LabelClass = clsLabel
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "A4_laser_785"
                 obj = New Cpt_A4_laser_785
                 obj.pd.DefaultPageSettings.Landscape = False
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "yu424"  'yu424
                 obj = New Cpt_A4_laser_424
                 obj.pd.DefaultPageSettings.Landscape = False
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "A5_laser_a4"
                 If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\b2w.dll") = True Then
                     obj = New Cpt_A5_laser_a4_b2w
                     obj.pd.DefaultPageSettings.Landscape = False
-                    AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                    AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
                 Else
                     obj = New Cpt_A5_laser_a4
                     obj.pd.DefaultPageSettings.Landscape = False
-                    AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                    AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
                 End If
 
             Case "A5_laser_collect_a4"
@@ -259,11 +259,11 @@ Public Class Frm_Preview_Free
                     If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\b2w.dll") = True Then
                         obj = New Cpt_A5_laser_collect_a4_b2w_new
                         obj.pd.DefaultPageSettings.Landscape = False
-                        AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                        AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
                     Else
                         obj = New Cpt_A5_laser_collect_a4_new
                         obj.pd.DefaultPageSettings.Landscape = False
-                        AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                        AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
 
                     End If
                 Else
@@ -271,11 +271,11 @@ Public Class Frm_Preview_Free
                     If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\b2w.dll") = True Then
                         obj = New Cpt_A5_laser_collect_a4_b2w
                         obj.pd.DefaultPageSettings.Landscape = False
-                        AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                        AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
                     Else
                         obj = New Cpt_A5_laser_collect_a4
                         obj.pd.DefaultPageSettings.Landscape = False
-                        AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                        AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
                     End If
                 End If
 
@@ -283,11 +283,11 @@ Public Class Frm_Preview_Free
                 If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\b2w.dll") = True Then
                     obj = New Cpt_A5_laser_collect_a4_b2w_new
                     obj.pd.DefaultPageSettings.Landscape = False
-                    AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                    AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
                 Else
                     obj = New Cpt_A5_laser_collect_a4_new
                     obj.pd.DefaultPageSettings.Landscape = False
-                    AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                    AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
 
                 End If
 
@@ -296,59 +296,59 @@ Public Class Frm_Preview_Free
                 If Date.Today >= Date.Parse("2021/04/01") Then
                     obj = New Cpt_A5_inkjet_collect_a4_new
                     obj.pd.DefaultPageSettings.Landscape = False
-                    AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                    AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
                 Else
                     obj = New Cpt_A5_inkjet_collect_a4
                     obj.pd.DefaultPageSettings.Landscape = False
-                    AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                    AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
                 End If
             Case "A5_inkjet_collect_a4_new"
                 obj = New Cpt_A5_inkjet_collect_a4_new
                 obj.pd.DefaultPageSettings.Landscape = False
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
 
             Case "A5_laser_inkjet_a4"
                 obj = New Cpt_A5_inkjet_a4
                 obj.pd.DefaultPageSettings.Landscape = False
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "A5_laser_tyaku"
                 If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\b2w.dll") = True Then
                     obj = New Cpt_A5_laser_tyaku_b2w
                     obj.pd.DefaultPageSettings.Landscape = False
-                    AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                    AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
                 Else
                     obj = New Cpt_A5_laser_tyaku
                     obj.pd.DefaultPageSettings.Landscape = False
-                    AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                    AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
                 End If
             Case "A5_laser_tyaku_a4"
                 If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\b2w.dll") = True Then
                     obj = New Cpt_A5_laser_tyaku_a4_b2w
                     obj.pd.DefaultPageSettings.Landscape = False
-                    AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                    AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
                 Else
                     obj = New Cpt_A5_laser_tyaku_a4
                     obj.pd.DefaultPageSettings.Landscape = False
-                    AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                    AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
                 End If
 
             Case "A5_inkjet_tyaku"
                 obj = New Cpt_A5_inkjet_tyaku
                 obj.pd.DefaultPageSettings.Landscape = False
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "A5_inkjet_tyaku_a4"
                 obj = New Cpt_A5_inkjet_tyaku_a4
                 obj.pd.DefaultPageSettings.Landscape = False
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
             Case "A5_laser_time_a4"
                 obj = New Cpt_A5_laser_time_a4
                 obj.pd.DefaultPageSettings.Landscape = False
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
 
             Case "A5_inkjet_time_a4"
                 obj = New Cpt_A5_inkjet_time_a4
                 obj.pd.DefaultPageSettings.Landscape = False
-                AddHandler obj.pd.EndPrint, AddressOf Me.endprin
+                AddHandler CType(obj.pd, System.Drawing.Printing.PrintDocument).EndPrint, AddressOf Me.endprin
 
         End Select
 

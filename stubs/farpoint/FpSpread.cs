@@ -60,7 +60,7 @@ namespace FarPoint.Win.Spread
         public SelectionBlockOptions SelectionBlockOptions { get; set; } = SelectionBlockOptions.Cells | SelectionBlockOptions.Rows | SelectionBlockOptions.Columns | SelectionBlockOptions.Sheet;
         public TabStripPolicy TabStripPolicy { get; set; }
         public float TabStripRatio { get; set; }
-        public bool About { get; set; }
+        public string About { get; set; }
         public bool ScrollBarShowMax { get; set; }
         public ScrollBarPolicy ColumnSplitBoxPolicy { get; set; }
         public ScrollBarPolicy RowSplitBoxPolicy { get; set; }
@@ -772,14 +772,15 @@ namespace FarPoint.Win.Spread
                     if (Convert.ToString(old) != Convert.ToString(nv) || (old == null) != (nv == null)) s.data.SetValue(r, c, nv);
                     changed = Convert.ToString(nv) != (editStart ?? "");
                 }
+                // The handlers still see the editor (EditingControl) while Change and EditModeOff run.
+                if (changed) Change?.Invoke(this, new ChangeEventArgs(ViewOf(s), r, c));
+                EditModeOff?.Invoke(this, EventArgs.Empty);
                 editor = null;
                 ed.Leave -= EditorLeave;
                 bool hadFocus = ed.Focused;
                 Controls.Remove(ed);
                 if (hadFocus) Focus();
                 BeginInvoke((Action)ed.Dispose);
-                if (changed) Change?.Invoke(this, new ChangeEventArgs(ViewOf(s), r, c));
-                EditModeOff?.Invoke(this, EventArgs.Empty);
             }
             finally { inEdit = false; }
             Invalidate();

@@ -35,6 +35,9 @@ Public Class CmnTest
         Assert.Equal(IniFile.ReadValue(IniPath(), "database", "servername"), IniFile.ReadValue(path, "database", "servername"))
         Assert.Equal("", IniFile.ReadValue(path, "TESTSECTION", "missing"))
         Assert.Equal("", IniFile.ReadValue(path, "missingsection", "key1"))
+        Dim seeded = "1"
+        GetIniFile("missingsection", "key1", seeded)
+        Assert.Equal("1", seeded)
         Assert.Equal(1, IO.File.ReadAllLines(path).Count(Function(l) l.Trim().ToLower() = "[testsection]"))
 
         Dim server As String = Nothing

@@ -144,58 +144,58 @@ Namespace Ds_syukeiTableAdapters
             Me._commandCollection = New Global.System.Data.SqlClient.SqlCommand(9) {}
             Me._commandCollection(0) = New Global.System.Data.SqlClient.SqlCommand()
             Me._commandCollection(0).Connection = Me.Connection
-            Me._commandCollection(0).CommandText = "SELECT            ISNULL(m_syohin.hinsyu_cd, N'') AS cd1, ISNULL(m_hinsyu.hinsyu_name, N'') AS item1, m_syohin.syohin_cd AS cd2, ISNULL(m_syohin.syohin_name, N'') AS item2, m_syohin.juryo, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail.Syohin_su1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail.Denno = B.Denno AND v_syohin_detail.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail.company_cd = B.company_cd" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail.syohin_id1 = m_syohin.syohin_cd)), 0) AS suryo, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_5.Syohin_amount1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_5 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_5.Denno = B.Denno AND v_syohin_detail_5.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_5.company_cd = B.company_cd" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail_5.syohin_id1 = m_syohin.syohin_cd)), 0) AS amount, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_3.Syohin_su1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_3 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_3.Denno = B.Denno AND v_syohin_detail_3.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_3.company_cd = B.company_cd" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_3.syohin_id1 = m_syohin.syohin_cd)), 0) AS suryo_z, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_2.Syohin_amount1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_2 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_2.Denno = B.Denno AND v_syohin_detail_2.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_2.company_cd = B.company_cd" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_2.syohin_id1 = m_syohin.syohin_cd)), 0) AS amount_z, '受付日' AS dt_name, @dt_s AS dt_s, " & CChar(13) & CChar(10) &
-                "                        @dt_e AS dt_e, m_company.company_name" & CChar(13) & CChar(10) &
-                "FROM              m_syohin LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                        m_hinsyu ON m_syohin.company_cd = m_hinsyu.company_cd AND m_syohin.hinsyu_cd = m_hinsyu.hinsyu_cd CROSS JOIN" & CChar(13) & CChar(10) &
-                "                        m_company" & CChar(13) & CChar(10) &
-                "WHERE             (m_syohin.company_cd = @com) AND (m_syohin.syohin_cd IN" & CChar(13) & CChar(10) &
-                "                            (SELECT            syohin_id1" & CChar(13) & CChar(10) &
-                "                               FROM              v_syohin_detail AS v_syohin_detail_1" & CChar(13) & CChar(10) &
-                "                               WHERE             (den_toroku_dt BETWEEN @zen_dt_s AND @dt_e) AND (company_cd = @com)" & CChar(13) & CChar(10) &
-                "                               GROUP BY       syohin_id1)) AND (m_company.company_cd = @com)" & CChar(13) & CChar(10) &
-                "GROUP BY      ISNULL(m_syohin.hinsyu_cd, N''), ISNULL(m_hinsyu.hinsyu_name, N''), m_syohin.syohin_cd, ISNULL(m_syohin.syohin_name, N''), m_syohin.juryo, m_company.company_name" & CChar(13) & CChar(10) &
-                "UNION ALL" & CChar(13) & CChar(10) &
-                "SELECT            '' AS Expr1, '' AS Expr2, 'zzzzzzzzzz' AS Expr3, '請求時値引' AS Expr4, 0 AS Expr5, 0 AS Expr6, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              t_seikyu" & CChar(13) & CChar(10) &
-                "                                 WHERE             EXISTS" & CChar(13) & CChar(10) &
-                "                                                             (SELECT            seikyu_no, seikyu_reg_dt, company_cd" & CChar(13) & CChar(10) &
-                "                                                                FROM              Buy" & CChar(13) & CChar(10) &
-                "                                                                WHERE             (company_cd = t_seikyu.company_cd) AND (seikyu_no = t_seikyu.seikyu_no) AND (seikyu_reg_dt = t_seikyu.seikyu_reg_dt) AND (t_seikyu.company_cd = @com) AND (den_toroku_dt BETWEEN " & CChar(13) & CChar(10) &
-                "                                                                                        @dt_s AND @dt_e))), 0) AS Expr7, 0 AS Expr8, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              t_seikyu AS t_seikyu_3" & CChar(13) & CChar(10) &
-                "                                 WHERE             EXISTS" & CChar(13) & CChar(10) &
-                "                                                             (SELECT            seikyu_no, seikyu_reg_dt, company_cd" & CChar(13) & CChar(10) &
-                "                                                                FROM              Buy AS Buy_3" & CChar(13) & CChar(10) &
-                "                                                                WHERE             (company_cd = t_seikyu_3.company_cd) AND (seikyu_no = t_seikyu_3.seikyu_no) AND (seikyu_reg_dt = t_seikyu_3.seikyu_reg_dt) AND (t_seikyu_3.company_cd = @com) AND " & CChar(13) & CChar(10) &
-                "                                                                                        (den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e))), 0) AS Expr9, '受付日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, company_name" & CChar(13) & CChar(10) &
-                "FROM              m_company AS m_company_1" & CChar(13) & CChar(10) &
-                "WHERE             (company_cd = @com) AND (ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              t_seikyu AS t_seikyu_2" & CChar(13) & CChar(10) &
-                "                                 WHERE             EXISTS" & CChar(13) & CChar(10) &
-                "                                                             (SELECT            seikyu_no, seikyu_reg_dt, company_cd" & CChar(13) & CChar(10) &
-                "                                                                FROM              Buy AS Buy_2" & CChar(13) & CChar(10) &
-                "                                                                WHERE             (company_cd = t_seikyu_2.company_cd) AND (seikyu_no = t_seikyu_2.seikyu_no) AND (seikyu_reg_dt = t_seikyu_2.seikyu_reg_dt) AND (t_seikyu_2.company_cd = @com) AND " & CChar(13) & CChar(10) &
-                "                                                                                        (den_toroku_dt BETWEEN @dt_s AND @dt_e))), 0) <> 0)" & CChar(13) & CChar(10) &
+            Me._commandCollection(0).CommandText = "SELECT            ISNULL(m_syohin.hinsyu_cd, N'') AS cd1, ISNULL(m_hinsyu.hinsyu_name, N'') AS item1, m_syohin.syohin_cd AS cd2, ISNULL(m_syohin.syohin_name, N'') AS item2, m_syohin.juryo, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail.Syohin_su1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail.Denno = B.Denno AND v_syohin_detail.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail.company_cd = B.company_cd" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail.syohin_id1 = m_syohin.syohin_cd)), 0) AS suryo, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_5.Syohin_amount1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_5 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_5.Denno = B.Denno AND v_syohin_detail_5.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_5.company_cd = B.company_cd" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail_5.syohin_id1 = m_syohin.syohin_cd)), 0) AS amount, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_3.Syohin_su1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_3 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_3.Denno = B.Denno AND v_syohin_detail_3.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_3.company_cd = B.company_cd" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_3.syohin_id1 = m_syohin.syohin_cd)), 0) AS suryo_z, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_2.Syohin_amount1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_2 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_2.Denno = B.Denno AND v_syohin_detail_2.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_2.company_cd = B.company_cd" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_2.syohin_id1 = m_syohin.syohin_cd)), 0) AS amount_z, '受付日' AS dt_name, @dt_s AS dt_s, " & ChrW(13) & ChrW(10) &
+                "                        @dt_e AS dt_e, m_company.company_name" & ChrW(13) & ChrW(10) &
+                "FROM              m_syohin LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                        m_hinsyu ON m_syohin.company_cd = m_hinsyu.company_cd AND m_syohin.hinsyu_cd = m_hinsyu.hinsyu_cd CROSS JOIN" & ChrW(13) & ChrW(10) &
+                "                        m_company" & ChrW(13) & ChrW(10) &
+                "WHERE             (m_syohin.company_cd = @com) AND (m_syohin.syohin_cd IN" & ChrW(13) & ChrW(10) &
+                "                            (SELECT            syohin_id1" & ChrW(13) & ChrW(10) &
+                "                               FROM              v_syohin_detail AS v_syohin_detail_1" & ChrW(13) & ChrW(10) &
+                "                               WHERE             (den_toroku_dt BETWEEN @zen_dt_s AND @dt_e) AND (company_cd = @com)" & ChrW(13) & ChrW(10) &
+                "                               GROUP BY       syohin_id1)) AND (m_company.company_cd = @com)" & ChrW(13) & ChrW(10) &
+                "GROUP BY      ISNULL(m_syohin.hinsyu_cd, N''), ISNULL(m_hinsyu.hinsyu_name, N''), m_syohin.syohin_cd, ISNULL(m_syohin.syohin_name, N''), m_syohin.juryo, m_company.company_name" & ChrW(13) & ChrW(10) &
+                "UNION ALL" & ChrW(13) & ChrW(10) &
+                "SELECT            '' AS Expr1, '' AS Expr2, 'zzzzzzzzzz' AS Expr3, '請求時値引' AS Expr4, 0 AS Expr5, 0 AS Expr6, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              t_seikyu" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             EXISTS" & ChrW(13) & ChrW(10) &
+                "                                                             (SELECT            seikyu_no, seikyu_reg_dt, company_cd" & ChrW(13) & ChrW(10) &
+                "                                                                FROM              Buy" & ChrW(13) & ChrW(10) &
+                "                                                                WHERE             (company_cd = t_seikyu.company_cd) AND (seikyu_no = t_seikyu.seikyu_no) AND (seikyu_reg_dt = t_seikyu.seikyu_reg_dt) AND (t_seikyu.company_cd = @com) AND (den_toroku_dt BETWEEN " & ChrW(13) & ChrW(10) &
+                "                                                                                        @dt_s AND @dt_e))), 0) AS Expr7, 0 AS Expr8, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              t_seikyu AS t_seikyu_3" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             EXISTS" & ChrW(13) & ChrW(10) &
+                "                                                             (SELECT            seikyu_no, seikyu_reg_dt, company_cd" & ChrW(13) & ChrW(10) &
+                "                                                                FROM              Buy AS Buy_3" & ChrW(13) & ChrW(10) &
+                "                                                                WHERE             (company_cd = t_seikyu_3.company_cd) AND (seikyu_no = t_seikyu_3.seikyu_no) AND (seikyu_reg_dt = t_seikyu_3.seikyu_reg_dt) AND (t_seikyu_3.company_cd = @com) AND " & ChrW(13) & ChrW(10) &
+                "                                                                                        (den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e))), 0) AS Expr9, '受付日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, company_name" & ChrW(13) & ChrW(10) &
+                "FROM              m_company AS m_company_1" & ChrW(13) & ChrW(10) &
+                "WHERE             (company_cd = @com) AND (ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              t_seikyu AS t_seikyu_2" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             EXISTS" & ChrW(13) & ChrW(10) &
+                "                                                             (SELECT            seikyu_no, seikyu_reg_dt, company_cd" & ChrW(13) & ChrW(10) &
+                "                                                                FROM              Buy AS Buy_2" & ChrW(13) & ChrW(10) &
+                "                                                                WHERE             (company_cd = t_seikyu_2.company_cd) AND (seikyu_no = t_seikyu_2.seikyu_no) AND (seikyu_reg_dt = t_seikyu_2.seikyu_reg_dt) AND (t_seikyu_2.company_cd = @com) AND " & ChrW(13) & ChrW(10) &
+                "                                                                                        (den_toroku_dt BETWEEN @dt_s AND @dt_e))), 0) <> 0)" & ChrW(13) & ChrW(10) &
                 "ORDER BY       cd1, cd2"
             Me._commandCollection(0).CommandType = Global.System.Data.CommandType.Text
             Me._commandCollection(0).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@dt_s", Global.System.Data.SqlDbType.VarChar, 1024, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Current, False, Nothing, "", "", ""))
@@ -205,61 +205,61 @@ Namespace Ds_syukeiTableAdapters
             Me._commandCollection(0).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@zen_dt_e", Global.System.Data.SqlDbType.DateTime, 8, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Current, False, Nothing, "", "", ""))
             Me._commandCollection(1) = New Global.System.Data.SqlClient.SqlCommand()
             Me._commandCollection(1).Connection = Me.Connection
-            Me._commandCollection(1).CommandText = "SELECT            ISNULL(m_syohin.hinsyu_cd, N'') AS cd1, ISNULL(m_hinsyu.hinsyu_name, N'') AS item1, m_syohin.syohin_cd AS cd2, ISNULL(m_syohin.syohin_name, N'') AS item2, m_syohin.juryo, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail.Syohin_su1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail.Denno = B.Denno AND v_syohin_detail.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail.company_cd = B.company_cd" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail.hasou_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail.syohin_id1 = m_syohin.syohin_cd)), 0) AS suryo, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_5.Syohin_amount1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_5 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_5.Denno = B.Denno AND v_syohin_detail_5.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_5.company_cd = B.company_cd" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_5.hasou_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail_5.syohin_id1 = m_syohin.syohin_cd)), 0) AS amount, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_3.Syohin_su1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_3 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_3.Denno = B.Denno AND v_syohin_detail_3.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_3.company_cd = B.company_cd" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_3.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_3.syohin_id1 = m_syohin.syohin_cd)), 0) AS suryo_z, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_2.Syohin_amount1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_2 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_2.Denno = B.Denno AND v_syohin_detail_2.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_2.company_cd = B.company_cd" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_2.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_2.syohin_id1 = m_syohin.syohin_cd)), 0) AS amount_z, '発送日' AS dt_name, @dt_s AS dt_s," & CChar(13) & CChar(10) &
-                "                         @dt_e AS dt_e, m_company.company_name" & CChar(13) & CChar(10) &
-                "FROM              m_syohin LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                        m_hinsyu ON m_syohin.company_cd = m_hinsyu.company_cd AND m_syohin.hinsyu_cd = m_hinsyu.hinsyu_cd CROSS JOIN" & CChar(13) & CChar(10) &
-                "                        m_company" & CChar(13) & CChar(10) &
-                "WHERE             (m_syohin.company_cd = @com) AND (m_syohin.syohin_cd IN" & CChar(13) & CChar(10) &
-                "                            (SELECT            syohin_id1" & CChar(13) & CChar(10) &
-                "                               FROM              v_syohin_detail AS v_syohin_detail_1" & CChar(13) & CChar(10) &
-                "                               WHERE             (hasou_dt BETWEEN @zen_dt_s AND @dt_e) AND (company_cd = @com)" & CChar(13) & CChar(10) &
-                "                               GROUP BY       syohin_id1)) AND (m_company.company_cd = @com)" & CChar(13) & CChar(10) &
-                "GROUP BY      ISNULL(m_syohin.hinsyu_cd, N''), ISNULL(m_hinsyu.hinsyu_name, N''), m_syohin.syohin_cd, ISNULL(m_syohin.syohin_name, N''), m_syohin.juryo, m_company.company_name" & CChar(13) & CChar(10) &
-                "UNION ALL" & CChar(13) & CChar(10) &
-                "SELECT            '' AS Expr1, '' AS Expr2, 'zzzzzzzzzz' AS Expr3, '請求時値引' AS Expr4, 0 AS Expr5, 0 AS Expr6, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              t_seikyu" & CChar(13) & CChar(10) &
-                "                                 WHERE             EXISTS" & CChar(13) & CChar(10) &
-                "                                                             (SELECT            Buy.seikyu_no, Buy.seikyu_reg_dt, Buy.company_cd" & CChar(13) & CChar(10) &
-                "                                                                FROM              Buy INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                                                        Buy_detail ON Buy.company_cd = Buy_detail.company_cd AND Buy.Denno = Buy_detail.Denno AND Buy.den_toroku_dt = Buy_detail.den_toroku_dt" & CChar(13) & CChar(10) &
-                "                                                                WHERE             (Buy.company_cd = t_seikyu.company_cd) AND (Buy.seikyu_no = t_seikyu.seikyu_no) AND (Buy.seikyu_reg_dt = t_seikyu.seikyu_reg_dt) AND (t_seikyu.company_cd = @com) AND " & CChar(13) & CChar(10) &
-                "                                                                                        (Buy_detail.hasou_dt BETWEEN @dt_s AND @dt_e))), 0) AS Expr7, 0 AS Expr8, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              t_seikyu AS t_seikyu_3" & CChar(13) & CChar(10) &
-                "                                 WHERE             EXISTS" & CChar(13) & CChar(10) &
-                "                                                             (SELECT            Buy_3.seikyu_no, Buy_3.seikyu_reg_dt, Buy_3.company_cd" & CChar(13) & CChar(10) &
-                "                                                                FROM              Buy AS Buy_3 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                                                        Buy_detail AS Buy_detail_3 ON Buy_3.company_cd = Buy_detail_3.company_cd AND Buy_3.Denno = Buy_detail_3.Denno AND Buy_3.den_toroku_dt = Buy_detail_3.den_toroku_dt" & CChar(13) & CChar(10) &
-                "                                                                WHERE             (Buy_3.company_cd = t_seikyu_3.company_cd) AND (Buy_3.seikyu_no = t_seikyu_3.seikyu_no) AND (Buy_3.seikyu_reg_dt = t_seikyu_3.seikyu_reg_dt) AND (t_seikyu_3.company_cd = @com) " & CChar(13) & CChar(10) &
-                "                                                                                        AND (Buy_detail_3.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e))), 0) AS Expr9, '発送日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, company_name" & CChar(13) & CChar(10) &
-                "FROM              m_company AS m_company_1" & CChar(13) & CChar(10) &
-                "WHERE             (company_cd = @com) AND (ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              t_seikyu AS t_seikyu_2" & CChar(13) & CChar(10) &
-                "                                 WHERE             EXISTS" & CChar(13) & CChar(10) &
-                "                                                             (SELECT            Buy_2.seikyu_no, Buy_2.seikyu_reg_dt, Buy_2.company_cd" & CChar(13) & CChar(10) &
-                "                                                                FROM              Buy AS Buy_2 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                                                        Buy_detail AS Buy_detail_2 ON Buy_2.company_cd = Buy_detail_2.company_cd AND Buy_2.Denno = Buy_detail_2.Denno AND Buy_2.den_toroku_dt = Buy_detail_2.den_toroku_dt" & CChar(13) & CChar(10) &
-                "                                                                WHERE             (Buy_2.company_cd = t_seikyu_2.company_cd) AND (Buy_2.seikyu_no = t_seikyu_2.seikyu_no) AND (Buy_2.seikyu_reg_dt = t_seikyu_2.seikyu_reg_dt) AND (t_seikyu_2.company_cd = @com) " & CChar(13) & CChar(10) &
-                "                                                                                        AND (Buy_detail_2.hasou_dt BETWEEN @dt_s AND @dt_e))), 0) <> 0)" & CChar(13) & CChar(10) &
+            Me._commandCollection(1).CommandText = "SELECT            ISNULL(m_syohin.hinsyu_cd, N'') AS cd1, ISNULL(m_hinsyu.hinsyu_name, N'') AS item1, m_syohin.syohin_cd AS cd2, ISNULL(m_syohin.syohin_name, N'') AS item2, m_syohin.juryo, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail.Syohin_su1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail.Denno = B.Denno AND v_syohin_detail.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail.company_cd = B.company_cd" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail.hasou_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail.syohin_id1 = m_syohin.syohin_cd)), 0) AS suryo, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_5.Syohin_amount1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_5 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_5.Denno = B.Denno AND v_syohin_detail_5.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_5.company_cd = B.company_cd" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_5.hasou_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail_5.syohin_id1 = m_syohin.syohin_cd)), 0) AS amount, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_3.Syohin_su1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_3 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_3.Denno = B.Denno AND v_syohin_detail_3.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_3.company_cd = B.company_cd" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_3.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_3.syohin_id1 = m_syohin.syohin_cd)), 0) AS suryo_z, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_2.Syohin_amount1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_2 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_2.Denno = B.Denno AND v_syohin_detail_2.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_2.company_cd = B.company_cd" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_2.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_2.syohin_id1 = m_syohin.syohin_cd)), 0) AS amount_z, '発送日' AS dt_name, @dt_s AS dt_s," & ChrW(13) & ChrW(10) &
+                "                         @dt_e AS dt_e, m_company.company_name" & ChrW(13) & ChrW(10) &
+                "FROM              m_syohin LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                        m_hinsyu ON m_syohin.company_cd = m_hinsyu.company_cd AND m_syohin.hinsyu_cd = m_hinsyu.hinsyu_cd CROSS JOIN" & ChrW(13) & ChrW(10) &
+                "                        m_company" & ChrW(13) & ChrW(10) &
+                "WHERE             (m_syohin.company_cd = @com) AND (m_syohin.syohin_cd IN" & ChrW(13) & ChrW(10) &
+                "                            (SELECT            syohin_id1" & ChrW(13) & ChrW(10) &
+                "                               FROM              v_syohin_detail AS v_syohin_detail_1" & ChrW(13) & ChrW(10) &
+                "                               WHERE             (hasou_dt BETWEEN @zen_dt_s AND @dt_e) AND (company_cd = @com)" & ChrW(13) & ChrW(10) &
+                "                               GROUP BY       syohin_id1)) AND (m_company.company_cd = @com)" & ChrW(13) & ChrW(10) &
+                "GROUP BY      ISNULL(m_syohin.hinsyu_cd, N''), ISNULL(m_hinsyu.hinsyu_name, N''), m_syohin.syohin_cd, ISNULL(m_syohin.syohin_name, N''), m_syohin.juryo, m_company.company_name" & ChrW(13) & ChrW(10) &
+                "UNION ALL" & ChrW(13) & ChrW(10) &
+                "SELECT            '' AS Expr1, '' AS Expr2, 'zzzzzzzzzz' AS Expr3, '請求時値引' AS Expr4, 0 AS Expr5, 0 AS Expr6, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              t_seikyu" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             EXISTS" & ChrW(13) & ChrW(10) &
+                "                                                             (SELECT            Buy.seikyu_no, Buy.seikyu_reg_dt, Buy.company_cd" & ChrW(13) & ChrW(10) &
+                "                                                                FROM              Buy INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                                                        Buy_detail ON Buy.company_cd = Buy_detail.company_cd AND Buy.Denno = Buy_detail.Denno AND Buy.den_toroku_dt = Buy_detail.den_toroku_dt" & ChrW(13) & ChrW(10) &
+                "                                                                WHERE             (Buy.company_cd = t_seikyu.company_cd) AND (Buy.seikyu_no = t_seikyu.seikyu_no) AND (Buy.seikyu_reg_dt = t_seikyu.seikyu_reg_dt) AND (t_seikyu.company_cd = @com) AND " & ChrW(13) & ChrW(10) &
+                "                                                                                        (Buy_detail.hasou_dt BETWEEN @dt_s AND @dt_e))), 0) AS Expr7, 0 AS Expr8, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              t_seikyu AS t_seikyu_3" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             EXISTS" & ChrW(13) & ChrW(10) &
+                "                                                             (SELECT            Buy_3.seikyu_no, Buy_3.seikyu_reg_dt, Buy_3.company_cd" & ChrW(13) & ChrW(10) &
+                "                                                                FROM              Buy AS Buy_3 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                                                        Buy_detail AS Buy_detail_3 ON Buy_3.company_cd = Buy_detail_3.company_cd AND Buy_3.Denno = Buy_detail_3.Denno AND Buy_3.den_toroku_dt = Buy_detail_3.den_toroku_dt" & ChrW(13) & ChrW(10) &
+                "                                                                WHERE             (Buy_3.company_cd = t_seikyu_3.company_cd) AND (Buy_3.seikyu_no = t_seikyu_3.seikyu_no) AND (Buy_3.seikyu_reg_dt = t_seikyu_3.seikyu_reg_dt) AND (t_seikyu_3.company_cd = @com) " & ChrW(13) & ChrW(10) &
+                "                                                                                        AND (Buy_detail_3.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e))), 0) AS Expr9, '発送日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, company_name" & ChrW(13) & ChrW(10) &
+                "FROM              m_company AS m_company_1" & ChrW(13) & ChrW(10) &
+                "WHERE             (company_cd = @com) AND (ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              t_seikyu AS t_seikyu_2" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             EXISTS" & ChrW(13) & ChrW(10) &
+                "                                                             (SELECT            Buy_2.seikyu_no, Buy_2.seikyu_reg_dt, Buy_2.company_cd" & ChrW(13) & ChrW(10) &
+                "                                                                FROM              Buy AS Buy_2 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                                                        Buy_detail AS Buy_detail_2 ON Buy_2.company_cd = Buy_detail_2.company_cd AND Buy_2.Denno = Buy_detail_2.Denno AND Buy_2.den_toroku_dt = Buy_detail_2.den_toroku_dt" & ChrW(13) & ChrW(10) &
+                "                                                                WHERE             (Buy_2.company_cd = t_seikyu_2.company_cd) AND (Buy_2.seikyu_no = t_seikyu_2.seikyu_no) AND (Buy_2.seikyu_reg_dt = t_seikyu_2.seikyu_reg_dt) AND (t_seikyu_2.company_cd = @com) " & ChrW(13) & ChrW(10) &
+                "                                                                                        AND (Buy_detail_2.hasou_dt BETWEEN @dt_s AND @dt_e))), 0) <> 0)" & ChrW(13) & ChrW(10) &
                 "ORDER BY       cd1, cd2"
             Me._commandCollection(1).CommandType = Global.System.Data.CommandType.Text
             Me._commandCollection(1).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@dt_s", Global.System.Data.SqlDbType.VarChar, 1024, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Current, False, Nothing, "", "", ""))
@@ -269,50 +269,50 @@ Namespace Ds_syukeiTableAdapters
             Me._commandCollection(1).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@zen_dt_e", Global.System.Data.SqlDbType.DateTime, 8, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Current, False, Nothing, "", "", ""))
             Me._commandCollection(2) = New Global.System.Data.SqlClient.SqlCommand()
             Me._commandCollection(2).Connection = Me.Connection
-            Me._commandCollection(2).CommandText = "SELECT ISNULL(m_syohin.hinsyu_cd, '') AS cd1, ISNULL(m_hinsyu.hinsyu_name, '') AS item1," & CChar(13) & CChar(10) &
-                "m_syohin.syohin_cd AS cd2, ISNULL(m_syohin.syohin_name, '') AS item2, m_syohin.juryo, " & CChar(13) & CChar(10) &
-                "ISNULL((SELECT            SUM(v_syohin_detail.Syohin_su1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail.Denno = B.Denno AND v_syohin_detail.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu ON B.company_cd = t_seikyu.company_cd AND B.seikyu_no = t_seikyu.seikyu_no AND B.seikyu_reg_dt = t_seikyu.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail.hasou_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail.hasou_dt IS NOT NULL) AND " & CChar(13) & CChar(10) &
-                "                                                         (B.seikyu_print_flg = '0') AND (t_seikyu.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu.nyukin_kakutei_flg = '0')), 0) AS suryo, " & CChar(13) & CChar(10) &
-                "ISNULL((SELECT            SUM(v_syohin_detail_5.Syohin_amount1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_5 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_5.Denno = B.Denno AND v_syohin_detail_5.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_5.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_5 ON B.company_cd = t_seikyu_5.company_cd AND B.seikyu_no = t_seikyu_5.seikyu_no AND B.seikyu_reg_dt = t_seikyu_5.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_5.hasou_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail_5.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_5.hasou_dt IS NOT NULL) AND " & CChar(13) & CChar(10) &
-                "                                                         (B.seikyu_print_flg = '0') AND (t_seikyu_5.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu_5.nyukin_kakutei_flg = '0')), 0) AS amount, " & CChar(13) & CChar(10) &
-                "ISNULL((SELECT            SUM(v_syohin_detail_3.Syohin_su1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_3 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_3.Denno = B.Denno AND v_syohin_detail_3.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_3.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_3 ON B.company_cd = t_seikyu_3.company_cd AND B.seikyu_no = t_seikyu_3.seikyu_no AND B.seikyu_reg_dt = t_seikyu_3.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_3.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_3.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_3.hasou_dt IS NOT NULL) AND " & CChar(13) & CChar(10) &
-                "                                                         (B.seikyu_print_flg = '0') AND (t_seikyu_3.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu_3.nyukin_kakutei_flg = '0')), 0) AS suryo_z, " & CChar(13) & CChar(10) &
-                "ISNULL((SELECT            SUM(v_syohin_detail_2.Syohin_amount1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_2 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_2.Denno = B.Denno AND v_syohin_detail_2.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_2.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_2 ON B.company_cd = t_seikyu_2.company_cd AND B.seikyu_no = t_seikyu_2.seikyu_no AND B.seikyu_reg_dt = t_seikyu_2.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_2.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_2.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_2.hasou_dt IS NOT NULL) AND " & CChar(13) & CChar(10) &
-                "                                                         (B.seikyu_print_flg = '0') AND (t_seikyu_2.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu_2.nyukin_kakutei_flg = '0')), 0) AS amount_z, " & CChar(13) & CChar(10) &
-                "'発送日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, m_company.company_name" & CChar(13) & CChar(10) &
-                "FROM m_syohin LEFT OUTER JOIN m_hinsyu ON m_syohin.company_cd = m_hinsyu.company_cd AND" & CChar(13) & CChar(10) &
-                "m_syohin.hinsyu_cd = m_hinsyu.hinsyu_cd, m_company" & CChar(13) & CChar(10) &
-                "WHERE             (m_syohin.company_cd = @com) AND (m_syohin.syohin_cd IN" & CChar(13) & CChar(10) &
-                "                            (SELECT            v_syohin_detail_1.syohin_id1" & CChar(13) & CChar(10) &
-                "                               FROM              v_syohin_detail AS v_syohin_detail_1 LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                       Buy ON Buy.company_cd = v_syohin_detail_1.company_cd AND Buy.Denno = v_syohin_detail_1.Denno AND Buy.den_toroku_dt = v_syohin_detail_1.den_toroku_dt LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                       t_seikyu AS t_seikyu_1 ON Buy.company_cd = t_seikyu_1.company_cd AND Buy.seikyu_no = t_seikyu_1.seikyu_no AND Buy.seikyu_reg_dt = t_seikyu_1.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                               WHERE             (v_syohin_detail_1.hasou_dt BETWEEN @zen_dt_s AND @dt_e) AND (v_syohin_detail_1.company_cd = @com) AND (v_syohin_detail_1.hasou_dt IS NOT NULL) AND (Buy.seikyu_print_flg = '0') AND " & CChar(13) & CChar(10) &
-                "                                                       (t_seikyu_1.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                       t_seikyu_1.nyukin_kakutei_flg = '0')" & CChar(13) & CChar(10) &
-                "                               GROUP BY       v_syohin_detail_1.syohin_id1)) AND (m_company.company_cd = @com)" & CChar(13) & CChar(10) &
-                "GROUP BY ISNULL(m_syohin.hinsyu_cd, ''), ISNULL(m_hinsyu.hinsyu_name, ''), " & CChar(13) & CChar(10) &
-                "m_syohin.syohin_cd, ISNULL(m_syohin.syohin_name, ''), m_syohin.juryo, m_company.company_name" & CChar(13) & CChar(10) &
+            Me._commandCollection(2).CommandText = "SELECT ISNULL(m_syohin.hinsyu_cd, '') AS cd1, ISNULL(m_hinsyu.hinsyu_name, '') AS item1," & ChrW(13) & ChrW(10) &
+                "m_syohin.syohin_cd AS cd2, ISNULL(m_syohin.syohin_name, '') AS item2, m_syohin.juryo, " & ChrW(13) & ChrW(10) &
+                "ISNULL((SELECT            SUM(v_syohin_detail.Syohin_su1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail.Denno = B.Denno AND v_syohin_detail.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu ON B.company_cd = t_seikyu.company_cd AND B.seikyu_no = t_seikyu.seikyu_no AND B.seikyu_reg_dt = t_seikyu.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail.hasou_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail.hasou_dt IS NOT NULL) AND " & ChrW(13) & ChrW(10) &
+                "                                                         (B.seikyu_print_flg = '0') AND (t_seikyu.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu.nyukin_kakutei_flg = '0')), 0) AS suryo, " & ChrW(13) & ChrW(10) &
+                "ISNULL((SELECT            SUM(v_syohin_detail_5.Syohin_amount1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_5 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_5.Denno = B.Denno AND v_syohin_detail_5.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_5.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_5 ON B.company_cd = t_seikyu_5.company_cd AND B.seikyu_no = t_seikyu_5.seikyu_no AND B.seikyu_reg_dt = t_seikyu_5.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_5.hasou_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail_5.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_5.hasou_dt IS NOT NULL) AND " & ChrW(13) & ChrW(10) &
+                "                                                         (B.seikyu_print_flg = '0') AND (t_seikyu_5.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu_5.nyukin_kakutei_flg = '0')), 0) AS amount, " & ChrW(13) & ChrW(10) &
+                "ISNULL((SELECT            SUM(v_syohin_detail_3.Syohin_su1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_3 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_3.Denno = B.Denno AND v_syohin_detail_3.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_3.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_3 ON B.company_cd = t_seikyu_3.company_cd AND B.seikyu_no = t_seikyu_3.seikyu_no AND B.seikyu_reg_dt = t_seikyu_3.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_3.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_3.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_3.hasou_dt IS NOT NULL) AND " & ChrW(13) & ChrW(10) &
+                "                                                         (B.seikyu_print_flg = '0') AND (t_seikyu_3.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu_3.nyukin_kakutei_flg = '0')), 0) AS suryo_z, " & ChrW(13) & ChrW(10) &
+                "ISNULL((SELECT            SUM(v_syohin_detail_2.Syohin_amount1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_2 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_2.Denno = B.Denno AND v_syohin_detail_2.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_2.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_2 ON B.company_cd = t_seikyu_2.company_cd AND B.seikyu_no = t_seikyu_2.seikyu_no AND B.seikyu_reg_dt = t_seikyu_2.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_2.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_2.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_2.hasou_dt IS NOT NULL) AND " & ChrW(13) & ChrW(10) &
+                "                                                         (B.seikyu_print_flg = '0') AND (t_seikyu_2.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu_2.nyukin_kakutei_flg = '0')), 0) AS amount_z, " & ChrW(13) & ChrW(10) &
+                "'発送日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, m_company.company_name" & ChrW(13) & ChrW(10) &
+                "FROM m_syohin LEFT OUTER JOIN m_hinsyu ON m_syohin.company_cd = m_hinsyu.company_cd AND" & ChrW(13) & ChrW(10) &
+                "m_syohin.hinsyu_cd = m_hinsyu.hinsyu_cd, m_company" & ChrW(13) & ChrW(10) &
+                "WHERE             (m_syohin.company_cd = @com) AND (m_syohin.syohin_cd IN" & ChrW(13) & ChrW(10) &
+                "                            (SELECT            v_syohin_detail_1.syohin_id1" & ChrW(13) & ChrW(10) &
+                "                               FROM              v_syohin_detail AS v_syohin_detail_1 LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                       Buy ON Buy.company_cd = v_syohin_detail_1.company_cd AND Buy.Denno = v_syohin_detail_1.Denno AND Buy.den_toroku_dt = v_syohin_detail_1.den_toroku_dt LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                       t_seikyu AS t_seikyu_1 ON Buy.company_cd = t_seikyu_1.company_cd AND Buy.seikyu_no = t_seikyu_1.seikyu_no AND Buy.seikyu_reg_dt = t_seikyu_1.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                               WHERE             (v_syohin_detail_1.hasou_dt BETWEEN @zen_dt_s AND @dt_e) AND (v_syohin_detail_1.company_cd = @com) AND (v_syohin_detail_1.hasou_dt IS NOT NULL) AND (Buy.seikyu_print_flg = '0') AND " & ChrW(13) & ChrW(10) &
+                "                                                       (t_seikyu_1.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                       t_seikyu_1.nyukin_kakutei_flg = '0')" & ChrW(13) & ChrW(10) &
+                "                               GROUP BY       v_syohin_detail_1.syohin_id1)) AND (m_company.company_cd = @com)" & ChrW(13) & ChrW(10) &
+                "GROUP BY ISNULL(m_syohin.hinsyu_cd, ''), ISNULL(m_hinsyu.hinsyu_name, ''), " & ChrW(13) & ChrW(10) &
+                "m_syohin.syohin_cd, ISNULL(m_syohin.syohin_name, ''), m_syohin.juryo, m_company.company_name" & ChrW(13) & ChrW(10) &
                 "ORDER BY       cd1, cd2"
             Me._commandCollection(2).CommandType = Global.System.Data.CommandType.Text
             Me._commandCollection(2).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@dt_s", Global.System.Data.SqlDbType.VarChar, 1024, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Current, False, Nothing, "", "", ""))
@@ -322,71 +322,71 @@ Namespace Ds_syukeiTableAdapters
             Me._commandCollection(2).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@zen_dt_e", Global.System.Data.SqlDbType.DateTime, 8, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Current, False, Nothing, "", "", ""))
             Me._commandCollection(3) = New Global.System.Data.SqlClient.SqlCommand()
             Me._commandCollection(3).Connection = Me.Connection
-            Me._commandCollection(3).CommandText = "SELECT            ISNULL(m_syohin.hinsyu_cd, N'') AS cd1, ISNULL(m_hinsyu.hinsyu_name, N'') AS item1, m_syohin.syohin_cd AS cd2, ISNULL(m_syohin.syohin_name, N'') AS item2, m_syohin.juryo, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail.Syohin_su1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail.Denno = B.Denno AND v_syohin_detail.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu ON B.company_cd = t_seikyu.company_cd AND B.seikyu_no = t_seikyu.seikyu_no AND B.seikyu_reg_dt = t_seikyu.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail.hasou_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail.syohin_id1 = m_syohin.syohin_cd) AND (t_seikyu.nyukin_kakutei_flg = '1')), 0) AS suryo, " & CChar(13) & CChar(10) &
-                "                        ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_5.Syohin_amount1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_5 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_5.Denno = B.Denno AND v_syohin_detail_5.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_5.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_5 ON B.company_cd = t_seikyu_5.company_cd AND B.seikyu_no = t_seikyu_5.seikyu_no AND B.seikyu_reg_dt = t_seikyu_5.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_5.hasou_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail_5.syohin_id1 = m_syohin.syohin_cd) AND (t_seikyu_5.nyukin_kakutei_flg = '1')), 0) AS amount, " & CChar(13) & CChar(10) &
-                "                        ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_3.Syohin_su1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_3 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_3.Denno = B.Denno AND v_syohin_detail_3.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_3.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_3 ON B.company_cd = t_seikyu_3.company_cd AND B.seikyu_no = t_seikyu_3.seikyu_no AND B.seikyu_reg_dt = t_seikyu_3.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_3.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_3.syohin_id1 = m_syohin.syohin_cd) AND (t_seikyu_3.nyukin_kakutei_flg = '1')), 0) " & CChar(13) & CChar(10) &
-                "                        AS suryo_z, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_2.Syohin_amount1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_2 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_2.Denno = B.Denno AND v_syohin_detail_2.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_2.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_2 ON B.company_cd = t_seikyu_2.company_cd AND B.seikyu_no = t_seikyu_2.seikyu_no AND B.seikyu_reg_dt = t_seikyu_2.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_2.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_2.syohin_id1 = m_syohin.syohin_cd) AND (t_seikyu_2.nyukin_kakutei_flg = '1')), 0) " & CChar(13) & CChar(10) &
-                "                        AS amount_z, '発送日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, m_company.company_name" & CChar(13) & CChar(10) &
-                "FROM              m_syohin LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                        m_hinsyu ON m_syohin.company_cd = m_hinsyu.company_cd AND m_syohin.hinsyu_cd = m_hinsyu.hinsyu_cd CROSS JOIN" & CChar(13) & CChar(10) &
-                "                        m_company" & CChar(13) & CChar(10) &
-                "WHERE             (m_syohin.company_cd = @com) AND (m_syohin.syohin_cd IN" & CChar(13) & CChar(10) &
-                "                            (SELECT            v_syohin_detail_1.syohin_id1" & CChar(13) & CChar(10) &
-                "                               FROM              v_syohin_detail AS v_syohin_detail_1 LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                       Buy ON Buy.company_cd = v_syohin_detail_1.company_cd AND Buy.Denno = v_syohin_detail_1.Denno AND Buy.den_toroku_dt = v_syohin_detail_1.den_toroku_dt LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                       t_seikyu AS t_seikyu_1 ON Buy.company_cd = t_seikyu_1.company_cd AND Buy.seikyu_no = t_seikyu_1.seikyu_no AND Buy.seikyu_reg_dt = t_seikyu_1.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                               WHERE             (v_syohin_detail_1.hasou_dt BETWEEN @zen_dt_s AND @dt_e) AND (v_syohin_detail_1.company_cd = @com) AND (t_seikyu_1.nyukin_kakutei_flg = '1')" & CChar(13) & CChar(10) &
-                "                               GROUP BY       v_syohin_detail_1.syohin_id1)) AND (m_company.company_cd = @com)" & CChar(13) & CChar(10) &
-                "GROUP BY      ISNULL(m_syohin.hinsyu_cd, N''), ISNULL(m_hinsyu.hinsyu_name, N''), m_syohin.syohin_cd, ISNULL(m_syohin.syohin_name, N''), m_syohin.juryo, m_company.company_name" & CChar(13) & CChar(10) &
-                "UNION ALL" & CChar(13) & CChar(10) &
-                "SELECT            '' AS Expr1, '' AS Expr2, 'zzzzzzzzzz' AS Expr3, '請求時値引' AS Expr4, 0 AS Expr5, 0 AS Expr6, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              t_seikyu AS t_seikyu_9" & CChar(13) & CChar(10) &
-                "                                 WHERE             EXISTS" & CChar(13) & CChar(10) &
-                "                                                             (SELECT            Buy_4.seikyu_no, Buy_4.seikyu_reg_dt, Buy_4.company_cd" & CChar(13) & CChar(10) &
-                "                                                                FROM              Buy AS Buy_4 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                                                        Buy_detail ON Buy_4.company_cd = Buy_detail.company_cd AND Buy_4.Denno = Buy_detail.Denno AND Buy_4.den_toroku_dt = Buy_detail.den_toroku_dt" & CChar(13) & CChar(10) &
-                "                                                                WHERE             (Buy_4.company_cd = t_seikyu_9.company_cd) AND (Buy_4.seikyu_no = t_seikyu_9.seikyu_no) AND (Buy_4.seikyu_reg_dt = t_seikyu_9.seikyu_reg_dt) AND (t_seikyu_9.company_cd = @com) " & CChar(13) & CChar(10) &
-                "                                                                                        AND (Buy_detail.hasou_dt BETWEEN @dt_s AND @dt_e) AND (t_seikyu_9.nyukin_kakutei_flg = '1'))), 0) AS Expr7, 0 AS Expr8, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              t_seikyu AS t_seikyu_8" & CChar(13) & CChar(10) &
-                "                                 WHERE             EXISTS" & CChar(13) & CChar(10) &
-                "                                                             (SELECT            Buy_3.seikyu_no, Buy_3.seikyu_reg_dt, Buy_3.company_cd" & CChar(13) & CChar(10) &
-                "                                                                FROM              Buy AS Buy_3 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                                                        Buy_detail AS Buy_detail_3 ON Buy_3.company_cd = Buy_detail_3.company_cd AND Buy_3.Denno = Buy_detail_3.Denno AND Buy_3.den_toroku_dt = Buy_detail_3.den_toroku_dt" & CChar(13) & CChar(10) &
-                "                                                                WHERE             (Buy_3.company_cd = t_seikyu_8.company_cd) AND (Buy_3.seikyu_no = t_seikyu_8.seikyu_no) AND (Buy_3.seikyu_reg_dt = t_seikyu_8.seikyu_reg_dt) AND (t_seikyu_8.company_cd = @com) " & CChar(13) & CChar(10) &
-                "                                                                                        AND (Buy_detail_3.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (t_seikyu_8.nyukin_kakutei_flg = '1'))), 0) AS Expr9, '発送日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, " & CChar(13) & CChar(10) &
-                "                        company_name" & CChar(13) & CChar(10) &
-                "FROM              m_company AS m_company_1" & CChar(13) & CChar(10) &
-                "WHERE             (company_cd = @com) AND (ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              t_seikyu AS t_seikyu_7" & CChar(13) & CChar(10) &
-                "                                 WHERE             EXISTS" & CChar(13) & CChar(10) &
-                "                                                             (SELECT            Buy_2.seikyu_no, Buy_2.seikyu_reg_dt, Buy_2.company_cd" & CChar(13) & CChar(10) &
-                "                                                                FROM              Buy AS Buy_2 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                                                        Buy_detail AS Buy_detail_2 ON Buy_2.company_cd = Buy_detail_2.company_cd AND Buy_2.Denno = Buy_detail_2.Denno AND Buy_2.den_toroku_dt = Buy_detail_2.den_toroku_dt" & CChar(13) & CChar(10) &
-                "                                                                WHERE             (Buy_2.company_cd = t_seikyu_7.company_cd) AND (Buy_2.seikyu_no = t_seikyu_7.seikyu_no) AND (Buy_2.seikyu_reg_dt = t_seikyu_7.seikyu_reg_dt) AND (t_seikyu_7.company_cd = @com) " & CChar(13) & CChar(10) &
-                "                                                                                        AND (Buy_detail_2.hasou_dt BETWEEN @dt_s AND @dt_e) AND (t_seikyu_7.nyukin_kakutei_flg = '1'))), 0) <> 0)" & CChar(13) & CChar(10) &
+            Me._commandCollection(3).CommandText = "SELECT            ISNULL(m_syohin.hinsyu_cd, N'') AS cd1, ISNULL(m_hinsyu.hinsyu_name, N'') AS item1, m_syohin.syohin_cd AS cd2, ISNULL(m_syohin.syohin_name, N'') AS item2, m_syohin.juryo, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail.Syohin_su1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail.Denno = B.Denno AND v_syohin_detail.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu ON B.company_cd = t_seikyu.company_cd AND B.seikyu_no = t_seikyu.seikyu_no AND B.seikyu_reg_dt = t_seikyu.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail.hasou_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail.syohin_id1 = m_syohin.syohin_cd) AND (t_seikyu.nyukin_kakutei_flg = '1')), 0) AS suryo, " & ChrW(13) & ChrW(10) &
+                "                        ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_5.Syohin_amount1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_5 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_5.Denno = B.Denno AND v_syohin_detail_5.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_5.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_5 ON B.company_cd = t_seikyu_5.company_cd AND B.seikyu_no = t_seikyu_5.seikyu_no AND B.seikyu_reg_dt = t_seikyu_5.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_5.hasou_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail_5.syohin_id1 = m_syohin.syohin_cd) AND (t_seikyu_5.nyukin_kakutei_flg = '1')), 0) AS amount, " & ChrW(13) & ChrW(10) &
+                "                        ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_3.Syohin_su1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_3 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_3.Denno = B.Denno AND v_syohin_detail_3.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_3.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_3 ON B.company_cd = t_seikyu_3.company_cd AND B.seikyu_no = t_seikyu_3.seikyu_no AND B.seikyu_reg_dt = t_seikyu_3.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_3.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_3.syohin_id1 = m_syohin.syohin_cd) AND (t_seikyu_3.nyukin_kakutei_flg = '1')), 0) " & ChrW(13) & ChrW(10) &
+                "                        AS suryo_z, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_2.Syohin_amount1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_2 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_2.Denno = B.Denno AND v_syohin_detail_2.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_2.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_2 ON B.company_cd = t_seikyu_2.company_cd AND B.seikyu_no = t_seikyu_2.seikyu_no AND B.seikyu_reg_dt = t_seikyu_2.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_2.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_2.syohin_id1 = m_syohin.syohin_cd) AND (t_seikyu_2.nyukin_kakutei_flg = '1')), 0) " & ChrW(13) & ChrW(10) &
+                "                        AS amount_z, '発送日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, m_company.company_name" & ChrW(13) & ChrW(10) &
+                "FROM              m_syohin LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                        m_hinsyu ON m_syohin.company_cd = m_hinsyu.company_cd AND m_syohin.hinsyu_cd = m_hinsyu.hinsyu_cd CROSS JOIN" & ChrW(13) & ChrW(10) &
+                "                        m_company" & ChrW(13) & ChrW(10) &
+                "WHERE             (m_syohin.company_cd = @com) AND (m_syohin.syohin_cd IN" & ChrW(13) & ChrW(10) &
+                "                            (SELECT            v_syohin_detail_1.syohin_id1" & ChrW(13) & ChrW(10) &
+                "                               FROM              v_syohin_detail AS v_syohin_detail_1 LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                       Buy ON Buy.company_cd = v_syohin_detail_1.company_cd AND Buy.Denno = v_syohin_detail_1.Denno AND Buy.den_toroku_dt = v_syohin_detail_1.den_toroku_dt LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                       t_seikyu AS t_seikyu_1 ON Buy.company_cd = t_seikyu_1.company_cd AND Buy.seikyu_no = t_seikyu_1.seikyu_no AND Buy.seikyu_reg_dt = t_seikyu_1.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                               WHERE             (v_syohin_detail_1.hasou_dt BETWEEN @zen_dt_s AND @dt_e) AND (v_syohin_detail_1.company_cd = @com) AND (t_seikyu_1.nyukin_kakutei_flg = '1')" & ChrW(13) & ChrW(10) &
+                "                               GROUP BY       v_syohin_detail_1.syohin_id1)) AND (m_company.company_cd = @com)" & ChrW(13) & ChrW(10) &
+                "GROUP BY      ISNULL(m_syohin.hinsyu_cd, N''), ISNULL(m_hinsyu.hinsyu_name, N''), m_syohin.syohin_cd, ISNULL(m_syohin.syohin_name, N''), m_syohin.juryo, m_company.company_name" & ChrW(13) & ChrW(10) &
+                "UNION ALL" & ChrW(13) & ChrW(10) &
+                "SELECT            '' AS Expr1, '' AS Expr2, 'zzzzzzzzzz' AS Expr3, '請求時値引' AS Expr4, 0 AS Expr5, 0 AS Expr6, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              t_seikyu AS t_seikyu_9" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             EXISTS" & ChrW(13) & ChrW(10) &
+                "                                                             (SELECT            Buy_4.seikyu_no, Buy_4.seikyu_reg_dt, Buy_4.company_cd" & ChrW(13) & ChrW(10) &
+                "                                                                FROM              Buy AS Buy_4 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                                                        Buy_detail ON Buy_4.company_cd = Buy_detail.company_cd AND Buy_4.Denno = Buy_detail.Denno AND Buy_4.den_toroku_dt = Buy_detail.den_toroku_dt" & ChrW(13) & ChrW(10) &
+                "                                                                WHERE             (Buy_4.company_cd = t_seikyu_9.company_cd) AND (Buy_4.seikyu_no = t_seikyu_9.seikyu_no) AND (Buy_4.seikyu_reg_dt = t_seikyu_9.seikyu_reg_dt) AND (t_seikyu_9.company_cd = @com) " & ChrW(13) & ChrW(10) &
+                "                                                                                        AND (Buy_detail.hasou_dt BETWEEN @dt_s AND @dt_e) AND (t_seikyu_9.nyukin_kakutei_flg = '1'))), 0) AS Expr7, 0 AS Expr8, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              t_seikyu AS t_seikyu_8" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             EXISTS" & ChrW(13) & ChrW(10) &
+                "                                                             (SELECT            Buy_3.seikyu_no, Buy_3.seikyu_reg_dt, Buy_3.company_cd" & ChrW(13) & ChrW(10) &
+                "                                                                FROM              Buy AS Buy_3 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                                                        Buy_detail AS Buy_detail_3 ON Buy_3.company_cd = Buy_detail_3.company_cd AND Buy_3.Denno = Buy_detail_3.Denno AND Buy_3.den_toroku_dt = Buy_detail_3.den_toroku_dt" & ChrW(13) & ChrW(10) &
+                "                                                                WHERE             (Buy_3.company_cd = t_seikyu_8.company_cd) AND (Buy_3.seikyu_no = t_seikyu_8.seikyu_no) AND (Buy_3.seikyu_reg_dt = t_seikyu_8.seikyu_reg_dt) AND (t_seikyu_8.company_cd = @com) " & ChrW(13) & ChrW(10) &
+                "                                                                                        AND (Buy_detail_3.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (t_seikyu_8.nyukin_kakutei_flg = '1'))), 0) AS Expr9, '発送日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, " & ChrW(13) & ChrW(10) &
+                "                        company_name" & ChrW(13) & ChrW(10) &
+                "FROM              m_company AS m_company_1" & ChrW(13) & ChrW(10) &
+                "WHERE             (company_cd = @com) AND (ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              t_seikyu AS t_seikyu_7" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             EXISTS" & ChrW(13) & ChrW(10) &
+                "                                                             (SELECT            Buy_2.seikyu_no, Buy_2.seikyu_reg_dt, Buy_2.company_cd" & ChrW(13) & ChrW(10) &
+                "                                                                FROM              Buy AS Buy_2 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                                                        Buy_detail AS Buy_detail_2 ON Buy_2.company_cd = Buy_detail_2.company_cd AND Buy_2.Denno = Buy_detail_2.Denno AND Buy_2.den_toroku_dt = Buy_detail_2.den_toroku_dt" & ChrW(13) & ChrW(10) &
+                "                                                                WHERE             (Buy_2.company_cd = t_seikyu_7.company_cd) AND (Buy_2.seikyu_no = t_seikyu_7.seikyu_no) AND (Buy_2.seikyu_reg_dt = t_seikyu_7.seikyu_reg_dt) AND (t_seikyu_7.company_cd = @com) " & ChrW(13) & ChrW(10) &
+                "                                                                                        AND (Buy_detail_2.hasou_dt BETWEEN @dt_s AND @dt_e) AND (t_seikyu_7.nyukin_kakutei_flg = '1'))), 0) <> 0)" & ChrW(13) & ChrW(10) &
                 "ORDER BY       cd1, cd2"
             Me._commandCollection(3).CommandType = Global.System.Data.CommandType.Text
             Me._commandCollection(3).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@dt_s", Global.System.Data.SqlDbType.VarChar, 1024, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Current, False, Nothing, "", "", ""))
@@ -396,78 +396,78 @@ Namespace Ds_syukeiTableAdapters
             Me._commandCollection(3).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@zen_dt_e", Global.System.Data.SqlDbType.DateTime, 8, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Current, False, Nothing, "", "", ""))
             Me._commandCollection(4) = New Global.System.Data.SqlClient.SqlCommand()
             Me._commandCollection(4).Connection = Me.Connection
-            Me._commandCollection(4).CommandText = "SELECT            ISNULL(m_syohin.hinsyu_cd, N'') AS cd1, ISNULL(m_hinsyu.hinsyu_name, N'') AS item1, m_syohin.syohin_cd AS cd2, ISNULL(m_syohin.syohin_name, N'') AS item2, m_syohin.juryo, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail.Syohin_su1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail.Denno = B.Denno AND v_syohin_detail.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu ON B.company_cd = t_seikyu.company_cd AND B.seikyu_no = t_seikyu.seikyu_no AND B.seikyu_reg_dt = t_seikyu.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail.hasou_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail.syohin_id1 = m_syohin.syohin_cd) AND (B.seikyu_print_flg <> '0') AND " & CChar(13) & CChar(10) &
-                "                                                         (t_seikyu.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu.nyukin_kakutei_flg = '0')), 0) AS suryo, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_5.Syohin_amount1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_5 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_5.Denno = B.Denno AND v_syohin_detail_5.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_5.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_5 ON B.company_cd = t_seikyu_5.company_cd AND B.seikyu_no = t_seikyu_5.seikyu_no AND B.seikyu_reg_dt = t_seikyu_5.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_5.hasou_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail_5.syohin_id1 = m_syohin.syohin_cd) AND (B.seikyu_print_flg <> '0') AND " & CChar(13) & CChar(10) &
-                "                                                         (t_seikyu_5.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu_5.nyukin_kakutei_flg = '0')), 0) AS amount, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_3.Syohin_su1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_3 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_3.Denno = B.Denno AND v_syohin_detail_3.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_3.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_3 ON B.company_cd = t_seikyu_3.company_cd AND B.seikyu_no = t_seikyu_3.seikyu_no AND B.seikyu_reg_dt = t_seikyu_3.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_3.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_3.syohin_id1 = m_syohin.syohin_cd) AND (B.seikyu_print_flg <> '0') AND " & CChar(13) & CChar(10) &
-                "                                                         (t_seikyu_3.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu_3.nyukin_kakutei_flg = '0')), 0) AS suryo_z, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_2.Syohin_amount1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_2 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_2.Denno = B.Denno AND v_syohin_detail_2.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_2.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_2 ON B.company_cd = t_seikyu_2.company_cd AND B.seikyu_no = t_seikyu_2.seikyu_no AND B.seikyu_reg_dt = t_seikyu_2.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_2.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_2.syohin_id1 = m_syohin.syohin_cd) AND (B.seikyu_print_flg <> '0') AND " & CChar(13) & CChar(10) &
-                "                                                         (t_seikyu_2.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu_2.nyukin_kakutei_flg = '0')), 0) AS amount_z, '発送日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, m_company.company_name" & CChar(13) & CChar(10) &
-                "FROM              m_syohin LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                        m_hinsyu ON m_syohin.company_cd = m_hinsyu.company_cd AND m_syohin.hinsyu_cd = m_hinsyu.hinsyu_cd CROSS JOIN" & CChar(13) & CChar(10) &
-                "                        m_company" & CChar(13) & CChar(10) &
-                "WHERE             (m_syohin.company_cd = @com) AND (m_syohin.syohin_cd IN" & CChar(13) & CChar(10) &
-                "                            (SELECT            v_syohin_detail_1.syohin_id1" & CChar(13) & CChar(10) &
-                "                               FROM              v_syohin_detail AS v_syohin_detail_1 LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                       Buy ON Buy.company_cd = v_syohin_detail_1.company_cd AND Buy.Denno = v_syohin_detail_1.Denno AND Buy.den_toroku_dt = v_syohin_detail_1.den_toroku_dt LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                       t_seikyu AS t_seikyu_1 ON Buy.company_cd = t_seikyu_1.company_cd AND Buy.seikyu_no = t_seikyu_1.seikyu_no AND Buy.seikyu_reg_dt = t_seikyu_1.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                               WHERE             (v_syohin_detail_1.hasou_dt BETWEEN @zen_dt_s AND @dt_e) AND (v_syohin_detail_1.company_cd = @com) AND (Buy.seikyu_print_flg <> '0') AND (t_seikyu_1.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                       t_seikyu_1.nyukin_kakutei_flg = '0')" & CChar(13) & CChar(10) &
-                "                               GROUP BY       v_syohin_detail_1.syohin_id1)) AND (m_company.company_cd = @com)" & CChar(13) & CChar(10) &
-                "GROUP BY      ISNULL(m_syohin.hinsyu_cd, N''), ISNULL(m_hinsyu.hinsyu_name, N''), m_syohin.syohin_cd, ISNULL(m_syohin.syohin_name, N''), m_syohin.juryo, m_company.company_name" & CChar(13) & CChar(10) &
-                "UNION ALL" & CChar(13) & CChar(10) &
-                "SELECT            '' AS Expr1, '' AS Expr2, 'zzzzzzzzzz' AS Expr3, '請求時値引' AS Expr4, 0 AS Expr5, 0 AS Expr6, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              t_seikyu AS t_seikyu_9" & CChar(13) & CChar(10) &
-                "                                 WHERE             EXISTS" & CChar(13) & CChar(10) &
-                "                                                             (SELECT            Buy_4.seikyu_no, Buy_4.seikyu_reg_dt, Buy_4.company_cd" & CChar(13) & CChar(10) &
-                "                                                                FROM              Buy AS Buy_4 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                                                        Buy_detail ON Buy_4.company_cd = Buy_detail.company_cd AND Buy_4.Denno = Buy_detail.Denno AND Buy_4.den_toroku_dt = Buy_detail.den_toroku_dt" & CChar(13) & CChar(10) &
-                "                                                                WHERE             (Buy_4.company_cd = t_seikyu_9.company_cd) AND (Buy_4.seikyu_no = t_seikyu_9.seikyu_no) AND (Buy_4.seikyu_reg_dt = t_seikyu_9.seikyu_reg_dt) AND (t_seikyu_9.company_cd = @com) " & CChar(13) & CChar(10) &
-                "                                                                                        AND (Buy_detail.hasou_dt BETWEEN @dt_s AND @dt_e) AND (Buy_4.seikyu_print_flg <> '0') AND (t_seikyu_9.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                                                        t_seikyu_9.nyukin_kakutei_flg = '0'))), 0) AS Expr7, 0 AS Expr8, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              t_seikyu AS t_seikyu_8" & CChar(13) & CChar(10) &
-                "                                 WHERE             EXISTS" & CChar(13) & CChar(10) &
-                "                                                             (SELECT            Buy_3.seikyu_no, Buy_3.seikyu_reg_dt, Buy_3.company_cd" & CChar(13) & CChar(10) &
-                "                                                                FROM              Buy AS Buy_3 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                                                        Buy_detail AS Buy_detail_3 ON Buy_3.company_cd = Buy_detail_3.company_cd AND Buy_3.Denno = Buy_detail_3.Denno AND Buy_3.den_toroku_dt = Buy_detail_3.den_toroku_dt" & CChar(13) & CChar(10) &
-                "                                                                WHERE             (Buy_3.company_cd = t_seikyu_8.company_cd) AND (Buy_3.seikyu_no = t_seikyu_8.seikyu_no) AND (Buy_3.seikyu_reg_dt = t_seikyu_8.seikyu_reg_dt) AND (t_seikyu_8.company_cd = @com) " & CChar(13) & CChar(10) &
-                "                                                                                        AND (Buy_detail_3.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (Buy_3.seikyu_print_flg <> '0') AND (t_seikyu_8.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                                                        t_seikyu_8.nyukin_kakutei_flg = '0'))), 0) AS Expr9, '発送日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, company_name" & CChar(13) & CChar(10) &
-                "FROM              m_company AS m_company_1" & CChar(13) & CChar(10) &
-                "WHERE             (company_cd = @com) AND (ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              t_seikyu AS t_seikyu_7" & CChar(13) & CChar(10) &
-                "                                 WHERE             EXISTS" & CChar(13) & CChar(10) &
-                "                                                             (SELECT            Buy_2.seikyu_no, Buy_2.seikyu_reg_dt, Buy_2.company_cd" & CChar(13) & CChar(10) &
-                "                                                                FROM              Buy AS Buy_2 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                                                        Buy_detail AS Buy_detail_2 ON Buy_2.company_cd = Buy_detail_2.company_cd AND Buy_2.Denno = Buy_detail_2.Denno AND Buy_2.den_toroku_dt = Buy_detail_2.den_toroku_dt" & CChar(13) & CChar(10) &
-                "                                                                WHERE             (Buy_2.company_cd = t_seikyu_7.company_cd) AND (Buy_2.seikyu_no = t_seikyu_7.seikyu_no) AND (Buy_2.seikyu_reg_dt = t_seikyu_7.seikyu_reg_dt) AND (t_seikyu_7.company_cd = @com) " & CChar(13) & CChar(10) &
-                "                                                                                        AND (Buy_detail_2.hasou_dt BETWEEN @dt_s AND @dt_e) AND (Buy_2.seikyu_print_flg <> '0') AND (t_seikyu_7.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                                                        t_seikyu_7.nyukin_kakutei_flg = '0'))), 0) <> 0)" & CChar(13) & CChar(10) &
+            Me._commandCollection(4).CommandText = "SELECT            ISNULL(m_syohin.hinsyu_cd, N'') AS cd1, ISNULL(m_hinsyu.hinsyu_name, N'') AS item1, m_syohin.syohin_cd AS cd2, ISNULL(m_syohin.syohin_name, N'') AS item2, m_syohin.juryo, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail.Syohin_su1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail.Denno = B.Denno AND v_syohin_detail.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu ON B.company_cd = t_seikyu.company_cd AND B.seikyu_no = t_seikyu.seikyu_no AND B.seikyu_reg_dt = t_seikyu.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail.hasou_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail.syohin_id1 = m_syohin.syohin_cd) AND (B.seikyu_print_flg <> '0') AND " & ChrW(13) & ChrW(10) &
+                "                                                         (t_seikyu.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu.nyukin_kakutei_flg = '0')), 0) AS suryo, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_5.Syohin_amount1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_5 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_5.Denno = B.Denno AND v_syohin_detail_5.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_5.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_5 ON B.company_cd = t_seikyu_5.company_cd AND B.seikyu_no = t_seikyu_5.seikyu_no AND B.seikyu_reg_dt = t_seikyu_5.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_5.hasou_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail_5.syohin_id1 = m_syohin.syohin_cd) AND (B.seikyu_print_flg <> '0') AND " & ChrW(13) & ChrW(10) &
+                "                                                         (t_seikyu_5.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu_5.nyukin_kakutei_flg = '0')), 0) AS amount, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_3.Syohin_su1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_3 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_3.Denno = B.Denno AND v_syohin_detail_3.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_3.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_3 ON B.company_cd = t_seikyu_3.company_cd AND B.seikyu_no = t_seikyu_3.seikyu_no AND B.seikyu_reg_dt = t_seikyu_3.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_3.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_3.syohin_id1 = m_syohin.syohin_cd) AND (B.seikyu_print_flg <> '0') AND " & ChrW(13) & ChrW(10) &
+                "                                                         (t_seikyu_3.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu_3.nyukin_kakutei_flg = '0')), 0) AS suryo_z, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_2.Syohin_amount1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_2 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_2.Denno = B.Denno AND v_syohin_detail_2.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_2.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_2 ON B.company_cd = t_seikyu_2.company_cd AND B.seikyu_no = t_seikyu_2.seikyu_no AND B.seikyu_reg_dt = t_seikyu_2.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (v_syohin_detail_2.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_2.syohin_id1 = m_syohin.syohin_cd) AND (B.seikyu_print_flg <> '0') AND " & ChrW(13) & ChrW(10) &
+                "                                                         (t_seikyu_2.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu_2.nyukin_kakutei_flg = '0')), 0) AS amount_z, '発送日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, m_company.company_name" & ChrW(13) & ChrW(10) &
+                "FROM              m_syohin LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                        m_hinsyu ON m_syohin.company_cd = m_hinsyu.company_cd AND m_syohin.hinsyu_cd = m_hinsyu.hinsyu_cd CROSS JOIN" & ChrW(13) & ChrW(10) &
+                "                        m_company" & ChrW(13) & ChrW(10) &
+                "WHERE             (m_syohin.company_cd = @com) AND (m_syohin.syohin_cd IN" & ChrW(13) & ChrW(10) &
+                "                            (SELECT            v_syohin_detail_1.syohin_id1" & ChrW(13) & ChrW(10) &
+                "                               FROM              v_syohin_detail AS v_syohin_detail_1 LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                       Buy ON Buy.company_cd = v_syohin_detail_1.company_cd AND Buy.Denno = v_syohin_detail_1.Denno AND Buy.den_toroku_dt = v_syohin_detail_1.den_toroku_dt LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                       t_seikyu AS t_seikyu_1 ON Buy.company_cd = t_seikyu_1.company_cd AND Buy.seikyu_no = t_seikyu_1.seikyu_no AND Buy.seikyu_reg_dt = t_seikyu_1.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                               WHERE             (v_syohin_detail_1.hasou_dt BETWEEN @zen_dt_s AND @dt_e) AND (v_syohin_detail_1.company_cd = @com) AND (Buy.seikyu_print_flg <> '0') AND (t_seikyu_1.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                       t_seikyu_1.nyukin_kakutei_flg = '0')" & ChrW(13) & ChrW(10) &
+                "                               GROUP BY       v_syohin_detail_1.syohin_id1)) AND (m_company.company_cd = @com)" & ChrW(13) & ChrW(10) &
+                "GROUP BY      ISNULL(m_syohin.hinsyu_cd, N''), ISNULL(m_hinsyu.hinsyu_name, N''), m_syohin.syohin_cd, ISNULL(m_syohin.syohin_name, N''), m_syohin.juryo, m_company.company_name" & ChrW(13) & ChrW(10) &
+                "UNION ALL" & ChrW(13) & ChrW(10) &
+                "SELECT            '' AS Expr1, '' AS Expr2, 'zzzzzzzzzz' AS Expr3, '請求時値引' AS Expr4, 0 AS Expr5, 0 AS Expr6, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              t_seikyu AS t_seikyu_9" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             EXISTS" & ChrW(13) & ChrW(10) &
+                "                                                             (SELECT            Buy_4.seikyu_no, Buy_4.seikyu_reg_dt, Buy_4.company_cd" & ChrW(13) & ChrW(10) &
+                "                                                                FROM              Buy AS Buy_4 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                                                        Buy_detail ON Buy_4.company_cd = Buy_detail.company_cd AND Buy_4.Denno = Buy_detail.Denno AND Buy_4.den_toroku_dt = Buy_detail.den_toroku_dt" & ChrW(13) & ChrW(10) &
+                "                                                                WHERE             (Buy_4.company_cd = t_seikyu_9.company_cd) AND (Buy_4.seikyu_no = t_seikyu_9.seikyu_no) AND (Buy_4.seikyu_reg_dt = t_seikyu_9.seikyu_reg_dt) AND (t_seikyu_9.company_cd = @com) " & ChrW(13) & ChrW(10) &
+                "                                                                                        AND (Buy_detail.hasou_dt BETWEEN @dt_s AND @dt_e) AND (Buy_4.seikyu_print_flg <> '0') AND (t_seikyu_9.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                                                        t_seikyu_9.nyukin_kakutei_flg = '0'))), 0) AS Expr7, 0 AS Expr8, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              t_seikyu AS t_seikyu_8" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             EXISTS" & ChrW(13) & ChrW(10) &
+                "                                                             (SELECT            Buy_3.seikyu_no, Buy_3.seikyu_reg_dt, Buy_3.company_cd" & ChrW(13) & ChrW(10) &
+                "                                                                FROM              Buy AS Buy_3 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                                                        Buy_detail AS Buy_detail_3 ON Buy_3.company_cd = Buy_detail_3.company_cd AND Buy_3.Denno = Buy_detail_3.Denno AND Buy_3.den_toroku_dt = Buy_detail_3.den_toroku_dt" & ChrW(13) & ChrW(10) &
+                "                                                                WHERE             (Buy_3.company_cd = t_seikyu_8.company_cd) AND (Buy_3.seikyu_no = t_seikyu_8.seikyu_no) AND (Buy_3.seikyu_reg_dt = t_seikyu_8.seikyu_reg_dt) AND (t_seikyu_8.company_cd = @com) " & ChrW(13) & ChrW(10) &
+                "                                                                                        AND (Buy_detail_3.hasou_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (Buy_3.seikyu_print_flg <> '0') AND (t_seikyu_8.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                                                        t_seikyu_8.nyukin_kakutei_flg = '0'))), 0) AS Expr9, '発送日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, company_name" & ChrW(13) & ChrW(10) &
+                "FROM              m_company AS m_company_1" & ChrW(13) & ChrW(10) &
+                "WHERE             (company_cd = @com) AND (ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              t_seikyu AS t_seikyu_7" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             EXISTS" & ChrW(13) & ChrW(10) &
+                "                                                             (SELECT            Buy_2.seikyu_no, Buy_2.seikyu_reg_dt, Buy_2.company_cd" & ChrW(13) & ChrW(10) &
+                "                                                                FROM              Buy AS Buy_2 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                                                        Buy_detail AS Buy_detail_2 ON Buy_2.company_cd = Buy_detail_2.company_cd AND Buy_2.Denno = Buy_detail_2.Denno AND Buy_2.den_toroku_dt = Buy_detail_2.den_toroku_dt" & ChrW(13) & ChrW(10) &
+                "                                                                WHERE             (Buy_2.company_cd = t_seikyu_7.company_cd) AND (Buy_2.seikyu_no = t_seikyu_7.seikyu_no) AND (Buy_2.seikyu_reg_dt = t_seikyu_7.seikyu_reg_dt) AND (t_seikyu_7.company_cd = @com) " & ChrW(13) & ChrW(10) &
+                "                                                                                        AND (Buy_detail_2.hasou_dt BETWEEN @dt_s AND @dt_e) AND (Buy_2.seikyu_print_flg <> '0') AND (t_seikyu_7.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                                                        t_seikyu_7.nyukin_kakutei_flg = '0'))), 0) <> 0)" & ChrW(13) & ChrW(10) &
                 "ORDER BY       cd1, cd2"
             Me._commandCollection(4).CommandType = Global.System.Data.CommandType.Text
             Me._commandCollection(4).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@dt_s", Global.System.Data.SqlDbType.VarChar, 1024, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Current, False, Nothing, "", "", ""))
@@ -477,48 +477,48 @@ Namespace Ds_syukeiTableAdapters
             Me._commandCollection(4).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@zen_dt_e", Global.System.Data.SqlDbType.DateTime, 8, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Current, False, Nothing, "", "", ""))
             Me._commandCollection(5) = New Global.System.Data.SqlClient.SqlCommand()
             Me._commandCollection(5).Connection = Me.Connection
-            Me._commandCollection(5).CommandText = "SELECT            ISNULL(m_syohin.hinsyu_cd, N'') AS cd1, ISNULL(m_hinsyu.hinsyu_name, N'') AS item1, m_syohin.syohin_cd AS cd2, ISNULL(m_syohin.syohin_name, N'') AS item2, m_syohin.juryo, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail.Syohin_su1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail.Denno = B.Denno AND v_syohin_detail.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu ON B.company_cd = t_seikyu.company_cd AND B.seikyu_no = t_seikyu.seikyu_no AND B.seikyu_reg_dt = t_seikyu.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail.hasou_dt IS NOT NULL) AND (B.seikyu_print_flg = '0') " & CChar(13) & CChar(10) &
-                "                                                         AND (t_seikyu.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu.nyukin_kakutei_flg = '0')), 0) AS suryo, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_5.Syohin_amount1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_5 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_5.Denno = B.Denno AND v_syohin_detail_5.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_5.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_5 ON B.company_cd = t_seikyu_5.company_cd AND B.seikyu_no = t_seikyu_5.seikyu_no AND B.seikyu_reg_dt = t_seikyu_5.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail_5.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_5.hasou_dt IS NOT NULL) AND " & CChar(13) & CChar(10) &
-                "                                                         (B.seikyu_print_flg = '0') AND (t_seikyu_5.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu_5.nyukin_kakutei_flg = '0')), 0) AS amount, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_3.Syohin_su1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_3 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_3.Denno = B.Denno AND v_syohin_detail_3.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_3.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_3 ON B.company_cd = t_seikyu_3.company_cd AND B.seikyu_no = t_seikyu_3.seikyu_no AND B.seikyu_reg_dt = t_seikyu_3.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_3.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_3.hasou_dt IS NOT NULL) AND " & CChar(13) & CChar(10) &
-                "                                                         (B.seikyu_print_flg = '0') AND (t_seikyu_3.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu_3.nyukin_kakutei_flg = '0')), 0) AS suryo_z, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_2.Syohin_amount1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_2 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_2.Denno = B.Denno AND v_syohin_detail_2.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_2.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_2 ON B.company_cd = t_seikyu_2.company_cd AND B.seikyu_no = t_seikyu_2.seikyu_no AND B.seikyu_reg_dt = t_seikyu_2.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_2.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_2.hasou_dt IS NOT NULL) AND " & CChar(13) & CChar(10) &
-                "                                                         (B.seikyu_print_flg = '0') AND (t_seikyu_2.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu_2.nyukin_kakutei_flg = '0')), 0) AS amount_z, '受付日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, m_company.company_name" & CChar(13) & CChar(10) &
-                "FROM              m_syohin LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                        m_hinsyu ON m_syohin.company_cd = m_hinsyu.company_cd AND m_syohin.hinsyu_cd = m_hinsyu.hinsyu_cd CROSS JOIN" & CChar(13) & CChar(10) &
-                "                        m_company" & CChar(13) & CChar(10) &
-                "WHERE             (m_syohin.company_cd = @com) AND (m_syohin.syohin_cd IN" & CChar(13) & CChar(10) &
-                "                            (SELECT            v_syohin_detail_1.syohin_id1" & CChar(13) & CChar(10) &
-                "                               FROM              v_syohin_detail AS v_syohin_detail_1 LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                       Buy ON Buy.company_cd = v_syohin_detail_1.company_cd AND Buy.Denno = v_syohin_detail_1.Denno AND Buy.den_toroku_dt = v_syohin_detail_1.den_toroku_dt LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                       t_seikyu AS t_seikyu_1 ON Buy.company_cd = t_seikyu_1.company_cd AND Buy.seikyu_no = t_seikyu_1.seikyu_no AND Buy.seikyu_reg_dt = t_seikyu_1.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                               WHERE             (v_syohin_detail_1.den_toroku_dt BETWEEN @zen_dt_s AND @dt_e) AND (v_syohin_detail_1.company_cd = @com) AND (v_syohin_detail_1.hasou_dt IS NOT NULL) AND (Buy.seikyu_print_flg = '0') AND " & CChar(13) & CChar(10) &
-                "                                                       (t_seikyu_1.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                       t_seikyu_1.nyukin_kakutei_flg = '0')" & CChar(13) & CChar(10) &
-                "                               GROUP BY       v_syohin_detail_1.syohin_id1)) AND (m_company.company_cd = @com)" & CChar(13) & CChar(10) &
-                "GROUP BY      ISNULL(m_syohin.hinsyu_cd, N''), ISNULL(m_hinsyu.hinsyu_name, N''), m_syohin.syohin_cd, ISNULL(m_syohin.syohin_name, N''), m_syohin.juryo, m_company.company_name" & CChar(13) & CChar(10) &
+            Me._commandCollection(5).CommandText = "SELECT            ISNULL(m_syohin.hinsyu_cd, N'') AS cd1, ISNULL(m_hinsyu.hinsyu_name, N'') AS item1, m_syohin.syohin_cd AS cd2, ISNULL(m_syohin.syohin_name, N'') AS item2, m_syohin.juryo, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail.Syohin_su1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail.Denno = B.Denno AND v_syohin_detail.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu ON B.company_cd = t_seikyu.company_cd AND B.seikyu_no = t_seikyu.seikyu_no AND B.seikyu_reg_dt = t_seikyu.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail.hasou_dt IS NOT NULL) AND (B.seikyu_print_flg = '0') " & ChrW(13) & ChrW(10) &
+                "                                                         AND (t_seikyu.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu.nyukin_kakutei_flg = '0')), 0) AS suryo, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_5.Syohin_amount1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_5 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_5.Denno = B.Denno AND v_syohin_detail_5.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_5.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_5 ON B.company_cd = t_seikyu_5.company_cd AND B.seikyu_no = t_seikyu_5.seikyu_no AND B.seikyu_reg_dt = t_seikyu_5.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail_5.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_5.hasou_dt IS NOT NULL) AND " & ChrW(13) & ChrW(10) &
+                "                                                         (B.seikyu_print_flg = '0') AND (t_seikyu_5.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu_5.nyukin_kakutei_flg = '0')), 0) AS amount, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_3.Syohin_su1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_3 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_3.Denno = B.Denno AND v_syohin_detail_3.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_3.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_3 ON B.company_cd = t_seikyu_3.company_cd AND B.seikyu_no = t_seikyu_3.seikyu_no AND B.seikyu_reg_dt = t_seikyu_3.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_3.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_3.hasou_dt IS NOT NULL) AND " & ChrW(13) & ChrW(10) &
+                "                                                         (B.seikyu_print_flg = '0') AND (t_seikyu_3.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu_3.nyukin_kakutei_flg = '0')), 0) AS suryo_z, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_2.Syohin_amount1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_2 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_2.Denno = B.Denno AND v_syohin_detail_2.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_2.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_2 ON B.company_cd = t_seikyu_2.company_cd AND B.seikyu_no = t_seikyu_2.seikyu_no AND B.seikyu_reg_dt = t_seikyu_2.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_2.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_2.hasou_dt IS NOT NULL) AND " & ChrW(13) & ChrW(10) &
+                "                                                         (B.seikyu_print_flg = '0') AND (t_seikyu_2.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu_2.nyukin_kakutei_flg = '0')), 0) AS amount_z, '受付日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, m_company.company_name" & ChrW(13) & ChrW(10) &
+                "FROM              m_syohin LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                        m_hinsyu ON m_syohin.company_cd = m_hinsyu.company_cd AND m_syohin.hinsyu_cd = m_hinsyu.hinsyu_cd CROSS JOIN" & ChrW(13) & ChrW(10) &
+                "                        m_company" & ChrW(13) & ChrW(10) &
+                "WHERE             (m_syohin.company_cd = @com) AND (m_syohin.syohin_cd IN" & ChrW(13) & ChrW(10) &
+                "                            (SELECT            v_syohin_detail_1.syohin_id1" & ChrW(13) & ChrW(10) &
+                "                               FROM              v_syohin_detail AS v_syohin_detail_1 LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                       Buy ON Buy.company_cd = v_syohin_detail_1.company_cd AND Buy.Denno = v_syohin_detail_1.Denno AND Buy.den_toroku_dt = v_syohin_detail_1.den_toroku_dt LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                       t_seikyu AS t_seikyu_1 ON Buy.company_cd = t_seikyu_1.company_cd AND Buy.seikyu_no = t_seikyu_1.seikyu_no AND Buy.seikyu_reg_dt = t_seikyu_1.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                               WHERE             (v_syohin_detail_1.den_toroku_dt BETWEEN @zen_dt_s AND @dt_e) AND (v_syohin_detail_1.company_cd = @com) AND (v_syohin_detail_1.hasou_dt IS NOT NULL) AND (Buy.seikyu_print_flg = '0') AND " & ChrW(13) & ChrW(10) &
+                "                                                       (t_seikyu_1.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                       t_seikyu_1.nyukin_kakutei_flg = '0')" & ChrW(13) & ChrW(10) &
+                "                               GROUP BY       v_syohin_detail_1.syohin_id1)) AND (m_company.company_cd = @com)" & ChrW(13) & ChrW(10) &
+                "GROUP BY      ISNULL(m_syohin.hinsyu_cd, N''), ISNULL(m_hinsyu.hinsyu_name, N''), m_syohin.syohin_cd, ISNULL(m_syohin.syohin_name, N''), m_syohin.juryo, m_company.company_name" & ChrW(13) & ChrW(10) &
                 "ORDER BY       cd1, cd2"
             Me._commandCollection(5).CommandType = Global.System.Data.CommandType.Text
             Me._commandCollection(5).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@dt_s", Global.System.Data.SqlDbType.VarChar, 1024, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Current, False, Nothing, "", "", ""))
@@ -528,48 +528,48 @@ Namespace Ds_syukeiTableAdapters
             Me._commandCollection(5).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@zen_dt_e", Global.System.Data.SqlDbType.DateTime, 8, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Current, False, Nothing, "", "", ""))
             Me._commandCollection(6) = New Global.System.Data.SqlClient.SqlCommand()
             Me._commandCollection(6).Connection = Me.Connection
-            Me._commandCollection(6).CommandText = "SELECT            ISNULL(m_syohin.hinsyu_cd, N'') AS cd1, ISNULL(m_hinsyu.hinsyu_name, N'') AS item1, m_syohin.syohin_cd AS cd2, ISNULL(m_syohin.syohin_name, N'') AS item2, m_syohin.juryo, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail.Syohin_su1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail.Denno = B.Denno AND v_syohin_detail.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu ON B.company_cd = t_seikyu.company_cd AND B.seikyu_no = t_seikyu.seikyu_no AND B.seikyu_reg_dt = t_seikyu.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail.print_flg = '0') AND (v_syohin_detail.hasou_dt IS NULL) " & CChar(13) & CChar(10) &
-                "                                                         AND (B.seikyu_print_flg = '0') AND (t_seikyu.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu.nyukin_kakutei_flg = '0')), 0) AS suryo, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_5.Syohin_amount1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_5 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_5.Denno = B.Denno AND v_syohin_detail_5.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_5.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_5 ON B.company_cd = t_seikyu_5.company_cd AND B.seikyu_no = t_seikyu_5.seikyu_no AND B.seikyu_reg_dt = t_seikyu_5.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail_5.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_5.print_flg = '0') AND " & CChar(13) & CChar(10) &
-                "                                                         (v_syohin_detail_5.hasou_dt IS NULL) AND (B.seikyu_print_flg = '0') AND (t_seikyu_5.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu_5.nyukin_kakutei_flg = '0')), 0) AS amount, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_3.Syohin_su1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_3 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_3.Denno = B.Denno AND v_syohin_detail_3.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_3.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_3 ON B.company_cd = t_seikyu_3.company_cd AND B.seikyu_no = t_seikyu_3.seikyu_no AND B.seikyu_reg_dt = t_seikyu_3.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_3.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_3.print_flg = '0') AND " & CChar(13) & CChar(10) &
-                "                                                         (v_syohin_detail_3.hasou_dt IS NULL) AND (B.seikyu_print_flg = '0') AND (t_seikyu_3.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu_3.nyukin_kakutei_flg = '0')), 0) AS suryo_z, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_2.Syohin_amount1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_2 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_2.Denno = B.Denno AND v_syohin_detail_2.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_2.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_2 ON B.company_cd = t_seikyu_2.company_cd AND B.seikyu_no = t_seikyu_2.seikyu_no AND B.seikyu_reg_dt = t_seikyu_2.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_2.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_2.print_flg = '0') AND " & CChar(13) & CChar(10) &
-                "                                                         (v_syohin_detail_2.hasou_dt IS NULL) AND (B.seikyu_print_flg = '0') AND (t_seikyu_2.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu_2.nyukin_kakutei_flg = '0')), 0) AS amount_z, '受付日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, m_company.company_name" & CChar(13) & CChar(10) &
-                "FROM              m_syohin LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                        m_hinsyu ON m_syohin.company_cd = m_hinsyu.company_cd AND m_syohin.hinsyu_cd = m_hinsyu.hinsyu_cd CROSS JOIN" & CChar(13) & CChar(10) &
-                "                        m_company" & CChar(13) & CChar(10) &
-                "WHERE             (m_syohin.company_cd = @com) AND (m_syohin.syohin_cd IN" & CChar(13) & CChar(10) &
-                "                            (SELECT            v_syohin_detail_1.syohin_id1" & CChar(13) & CChar(10) &
-                "                               FROM              v_syohin_detail AS v_syohin_detail_1 LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                       Buy ON Buy.company_cd = v_syohin_detail_1.company_cd AND Buy.Denno = v_syohin_detail_1.Denno AND Buy.den_toroku_dt = v_syohin_detail_1.den_toroku_dt LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                       t_seikyu AS t_seikyu_1 ON Buy.company_cd = t_seikyu_1.company_cd AND Buy.seikyu_no = t_seikyu_1.seikyu_no AND Buy.seikyu_reg_dt = t_seikyu_1.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                               WHERE             (v_syohin_detail_1.den_toroku_dt BETWEEN @zen_dt_s AND @dt_e) AND (v_syohin_detail_1.company_cd = @com) AND (v_syohin_detail_1.print_flg = '0') AND (v_syohin_detail_1.hasou_dt IS NULL) AND " & CChar(13) & CChar(10) &
-                "                                                       (Buy.seikyu_print_flg = '0') AND (t_seikyu_1.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                       t_seikyu_1.nyukin_kakutei_flg = '0')" & CChar(13) & CChar(10) &
-                "                               GROUP BY       v_syohin_detail_1.syohin_id1)) AND (m_company.company_cd = @com)" & CChar(13) & CChar(10) &
-                "GROUP BY      ISNULL(m_syohin.hinsyu_cd, N''), ISNULL(m_hinsyu.hinsyu_name, N''), m_syohin.syohin_cd, ISNULL(m_syohin.syohin_name, N''), m_syohin.juryo, m_company.company_name" & CChar(13) & CChar(10) &
+            Me._commandCollection(6).CommandText = "SELECT            ISNULL(m_syohin.hinsyu_cd, N'') AS cd1, ISNULL(m_hinsyu.hinsyu_name, N'') AS item1, m_syohin.syohin_cd AS cd2, ISNULL(m_syohin.syohin_name, N'') AS item2, m_syohin.juryo, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail.Syohin_su1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail.Denno = B.Denno AND v_syohin_detail.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu ON B.company_cd = t_seikyu.company_cd AND B.seikyu_no = t_seikyu.seikyu_no AND B.seikyu_reg_dt = t_seikyu.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail.print_flg = '0') AND (v_syohin_detail.hasou_dt IS NULL) " & ChrW(13) & ChrW(10) &
+                "                                                         AND (B.seikyu_print_flg = '0') AND (t_seikyu.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu.nyukin_kakutei_flg = '0')), 0) AS suryo, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_5.Syohin_amount1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_5 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_5.Denno = B.Denno AND v_syohin_detail_5.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_5.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_5 ON B.company_cd = t_seikyu_5.company_cd AND B.seikyu_no = t_seikyu_5.seikyu_no AND B.seikyu_reg_dt = t_seikyu_5.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail_5.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_5.print_flg = '0') AND " & ChrW(13) & ChrW(10) &
+                "                                                         (v_syohin_detail_5.hasou_dt IS NULL) AND (B.seikyu_print_flg = '0') AND (t_seikyu_5.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu_5.nyukin_kakutei_flg = '0')), 0) AS amount, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_3.Syohin_su1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_3 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_3.Denno = B.Denno AND v_syohin_detail_3.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_3.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_3 ON B.company_cd = t_seikyu_3.company_cd AND B.seikyu_no = t_seikyu_3.seikyu_no AND B.seikyu_reg_dt = t_seikyu_3.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_3.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_3.print_flg = '0') AND " & ChrW(13) & ChrW(10) &
+                "                                                         (v_syohin_detail_3.hasou_dt IS NULL) AND (B.seikyu_print_flg = '0') AND (t_seikyu_3.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu_3.nyukin_kakutei_flg = '0')), 0) AS suryo_z, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_2.Syohin_amount1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_2 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_2.Denno = B.Denno AND v_syohin_detail_2.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_2.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_2 ON B.company_cd = t_seikyu_2.company_cd AND B.seikyu_no = t_seikyu_2.seikyu_no AND B.seikyu_reg_dt = t_seikyu_2.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_2.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_2.print_flg = '0') AND " & ChrW(13) & ChrW(10) &
+                "                                                         (v_syohin_detail_2.hasou_dt IS NULL) AND (B.seikyu_print_flg = '0') AND (t_seikyu_2.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu_2.nyukin_kakutei_flg = '0')), 0) AS amount_z, '受付日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, m_company.company_name" & ChrW(13) & ChrW(10) &
+                "FROM              m_syohin LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                        m_hinsyu ON m_syohin.company_cd = m_hinsyu.company_cd AND m_syohin.hinsyu_cd = m_hinsyu.hinsyu_cd CROSS JOIN" & ChrW(13) & ChrW(10) &
+                "                        m_company" & ChrW(13) & ChrW(10) &
+                "WHERE             (m_syohin.company_cd = @com) AND (m_syohin.syohin_cd IN" & ChrW(13) & ChrW(10) &
+                "                            (SELECT            v_syohin_detail_1.syohin_id1" & ChrW(13) & ChrW(10) &
+                "                               FROM              v_syohin_detail AS v_syohin_detail_1 LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                       Buy ON Buy.company_cd = v_syohin_detail_1.company_cd AND Buy.Denno = v_syohin_detail_1.Denno AND Buy.den_toroku_dt = v_syohin_detail_1.den_toroku_dt LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                       t_seikyu AS t_seikyu_1 ON Buy.company_cd = t_seikyu_1.company_cd AND Buy.seikyu_no = t_seikyu_1.seikyu_no AND Buy.seikyu_reg_dt = t_seikyu_1.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                               WHERE             (v_syohin_detail_1.den_toroku_dt BETWEEN @zen_dt_s AND @dt_e) AND (v_syohin_detail_1.company_cd = @com) AND (v_syohin_detail_1.print_flg = '0') AND (v_syohin_detail_1.hasou_dt IS NULL) AND " & ChrW(13) & ChrW(10) &
+                "                                                       (Buy.seikyu_print_flg = '0') AND (t_seikyu_1.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                       t_seikyu_1.nyukin_kakutei_flg = '0')" & ChrW(13) & ChrW(10) &
+                "                               GROUP BY       v_syohin_detail_1.syohin_id1)) AND (m_company.company_cd = @com)" & ChrW(13) & ChrW(10) &
+                "GROUP BY      ISNULL(m_syohin.hinsyu_cd, N''), ISNULL(m_hinsyu.hinsyu_name, N''), m_syohin.syohin_cd, ISNULL(m_syohin.syohin_name, N''), m_syohin.juryo, m_company.company_name" & ChrW(13) & ChrW(10) &
                 "ORDER BY       cd1, cd2"
             Me._commandCollection(6).CommandType = Global.System.Data.CommandType.Text
             Me._commandCollection(6).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@dt_s", Global.System.Data.SqlDbType.VarChar, 1024, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Current, False, Nothing, "", "", ""))
@@ -579,65 +579,65 @@ Namespace Ds_syukeiTableAdapters
             Me._commandCollection(6).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@zen_dt_e", Global.System.Data.SqlDbType.DateTime, 8, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Current, False, Nothing, "", "", ""))
             Me._commandCollection(7) = New Global.System.Data.SqlClient.SqlCommand()
             Me._commandCollection(7).Connection = Me.Connection
-            Me._commandCollection(7).CommandText = "SELECT            ISNULL(m_syohin.hinsyu_cd, N'') AS cd1, ISNULL(m_hinsyu.hinsyu_name, N'') AS item1, m_syohin.syohin_cd AS cd2, ISNULL(m_syohin.syohin_name, N'') AS item2, m_syohin.juryo, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail.Syohin_su1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail.Denno = B.Denno AND v_syohin_detail.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu ON B.company_cd = t_seikyu.company_cd AND B.seikyu_no = t_seikyu.seikyu_no AND B.seikyu_reg_dt = t_seikyu.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail.syohin_id1 = m_syohin.syohin_cd) AND (t_seikyu.nyukin_kakutei_flg = '1')), 0) AS suryo, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_5.Syohin_amount1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_5 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_5.Denno = B.Denno AND v_syohin_detail_5.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_5.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_5 ON B.company_cd = t_seikyu_5.company_cd AND B.seikyu_no = t_seikyu_5.seikyu_no AND B.seikyu_reg_dt = t_seikyu_5.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail_5.syohin_id1 = m_syohin.syohin_cd) AND (t_seikyu_5.nyukin_kakutei_flg = '1')), 0) AS amount, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_3.Syohin_su1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_3 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_3.Denno = B.Denno AND v_syohin_detail_3.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_3.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_3 ON B.company_cd = t_seikyu_3.company_cd AND B.seikyu_no = t_seikyu_3.seikyu_no AND B.seikyu_reg_dt = t_seikyu_3.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_3.syohin_id1 = m_syohin.syohin_cd) AND (t_seikyu_3.nyukin_kakutei_flg = '1')), 0) AS suryo_z, " & CChar(13) & CChar(10) &
-                "                        ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_2.Syohin_amount1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_2 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_2.Denno = B.Denno AND v_syohin_detail_2.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_2.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_2 ON B.company_cd = t_seikyu_2.company_cd AND B.seikyu_no = t_seikyu_2.seikyu_no AND B.seikyu_reg_dt = t_seikyu_2.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_2.syohin_id1 = m_syohin.syohin_cd) AND (t_seikyu_2.nyukin_kakutei_flg = '1')), 0) AS amount_z, " & CChar(13) & CChar(10) &
-                "                        '受付日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, m_company.company_name" & CChar(13) & CChar(10) &
-                "FROM              m_syohin LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                        m_hinsyu ON m_syohin.company_cd = m_hinsyu.company_cd AND m_syohin.hinsyu_cd = m_hinsyu.hinsyu_cd CROSS JOIN" & CChar(13) & CChar(10) &
-                "                        m_company" & CChar(13) & CChar(10) &
-                "WHERE             (m_syohin.company_cd = @com) AND (m_syohin.syohin_cd IN" & CChar(13) & CChar(10) &
-                "                            (SELECT            v_syohin_detail_1.syohin_id1" & CChar(13) & CChar(10) &
-                "                               FROM              v_syohin_detail AS v_syohin_detail_1 LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                       Buy ON Buy.company_cd = v_syohin_detail_1.company_cd AND Buy.Denno = v_syohin_detail_1.Denno AND Buy.den_toroku_dt = v_syohin_detail_1.den_toroku_dt LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                       t_seikyu AS t_seikyu_1 ON Buy.company_cd = t_seikyu_1.company_cd AND Buy.seikyu_no = t_seikyu_1.seikyu_no AND Buy.seikyu_reg_dt = t_seikyu_1.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                               WHERE             (v_syohin_detail_1.den_toroku_dt BETWEEN @zen_dt_s AND @dt_e) AND (v_syohin_detail_1.company_cd = @com) AND (t_seikyu_1.nyukin_kakutei_flg = '1')" & CChar(13) & CChar(10) &
-                "                               GROUP BY       v_syohin_detail_1.syohin_id1)) AND (m_company.company_cd = @com)" & CChar(13) & CChar(10) &
-                "GROUP BY      ISNULL(m_syohin.hinsyu_cd, N''), ISNULL(m_hinsyu.hinsyu_name, N''), m_syohin.syohin_cd, ISNULL(m_syohin.syohin_name, N''), m_syohin.juryo, m_company.company_name" & CChar(13) & CChar(10) &
-                "UNION ALL" & CChar(13) & CChar(10) &
-                "SELECT            '' AS Expr1, '' AS Expr2, 'zzzzzzzzzz' AS Expr3, '請求時値引' AS Expr4, 0 AS Expr5, 0 AS Expr6, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              t_seikyu AS t_seikyu_9" & CChar(13) & CChar(10) &
-                "                                 WHERE             EXISTS" & CChar(13) & CChar(10) &
-                "                                                             (SELECT            seikyu_no, seikyu_reg_dt, company_cd" & CChar(13) & CChar(10) &
-                "                                                                FROM              Buy AS Buy_4" & CChar(13) & CChar(10) &
-                "                                                                WHERE             (company_cd = t_seikyu_9.company_cd) AND (seikyu_no = t_seikyu_9.seikyu_no) AND (seikyu_reg_dt = t_seikyu_9.seikyu_reg_dt) AND (t_seikyu_9.company_cd = @com) AND " & CChar(13) & CChar(10) &
-                "                                                                                        (den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (t_seikyu_9.nyukin_kakutei_flg = '1'))), 0) AS Expr7, 0 AS Expr8, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              t_seikyu AS t_seikyu_8" & CChar(13) & CChar(10) &
-                "                                 WHERE             EXISTS" & CChar(13) & CChar(10) &
-                "                                                             (SELECT            seikyu_no, seikyu_reg_dt, company_cd" & CChar(13) & CChar(10) &
-                "                                                                FROM              Buy AS Buy_3" & CChar(13) & CChar(10) &
-                "                                                                WHERE             (company_cd = t_seikyu_8.company_cd) AND (seikyu_no = t_seikyu_8.seikyu_no) AND (seikyu_reg_dt = t_seikyu_8.seikyu_reg_dt) AND (t_seikyu_8.company_cd = @com) AND " & CChar(13) & CChar(10) &
-                "                                                                                        (den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (t_seikyu_8.nyukin_kakutei_flg = '1'))), 0) AS Expr9, '受付日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, company_name" & CChar(13) & CChar(10) &
-                "FROM              m_company AS m_company_1" & CChar(13) & CChar(10) &
-                "WHERE             (company_cd = @com) AND (ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              t_seikyu AS t_seikyu_7" & CChar(13) & CChar(10) &
-                "                                 WHERE             EXISTS" & CChar(13) & CChar(10) &
-                "                                                             (SELECT            seikyu_no, seikyu_reg_dt, company_cd" & CChar(13) & CChar(10) &
-                "                                                                FROM              Buy AS Buy_2" & CChar(13) & CChar(10) &
-                "                                                                WHERE             (company_cd = t_seikyu_7.company_cd) AND (seikyu_no = t_seikyu_7.seikyu_no) AND (seikyu_reg_dt = t_seikyu_7.seikyu_reg_dt) AND (t_seikyu_7.company_cd = @com) AND " & CChar(13) & CChar(10) &
-                "                                                                                        (den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (t_seikyu_7.nyukin_kakutei_flg = '1'))), 0) <> 0)" & CChar(13) & CChar(10) &
+            Me._commandCollection(7).CommandText = "SELECT            ISNULL(m_syohin.hinsyu_cd, N'') AS cd1, ISNULL(m_hinsyu.hinsyu_name, N'') AS item1, m_syohin.syohin_cd AS cd2, ISNULL(m_syohin.syohin_name, N'') AS item2, m_syohin.juryo, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail.Syohin_su1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail.Denno = B.Denno AND v_syohin_detail.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu ON B.company_cd = t_seikyu.company_cd AND B.seikyu_no = t_seikyu.seikyu_no AND B.seikyu_reg_dt = t_seikyu.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail.syohin_id1 = m_syohin.syohin_cd) AND (t_seikyu.nyukin_kakutei_flg = '1')), 0) AS suryo, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_5.Syohin_amount1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_5 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_5.Denno = B.Denno AND v_syohin_detail_5.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_5.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_5 ON B.company_cd = t_seikyu_5.company_cd AND B.seikyu_no = t_seikyu_5.seikyu_no AND B.seikyu_reg_dt = t_seikyu_5.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail_5.syohin_id1 = m_syohin.syohin_cd) AND (t_seikyu_5.nyukin_kakutei_flg = '1')), 0) AS amount, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_3.Syohin_su1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_3 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_3.Denno = B.Denno AND v_syohin_detail_3.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_3.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_3 ON B.company_cd = t_seikyu_3.company_cd AND B.seikyu_no = t_seikyu_3.seikyu_no AND B.seikyu_reg_dt = t_seikyu_3.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_3.syohin_id1 = m_syohin.syohin_cd) AND (t_seikyu_3.nyukin_kakutei_flg = '1')), 0) AS suryo_z, " & ChrW(13) & ChrW(10) &
+                "                        ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_2.Syohin_amount1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_2 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_2.Denno = B.Denno AND v_syohin_detail_2.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_2.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_2 ON B.company_cd = t_seikyu_2.company_cd AND B.seikyu_no = t_seikyu_2.seikyu_no AND B.seikyu_reg_dt = t_seikyu_2.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_2.syohin_id1 = m_syohin.syohin_cd) AND (t_seikyu_2.nyukin_kakutei_flg = '1')), 0) AS amount_z, " & ChrW(13) & ChrW(10) &
+                "                        '受付日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, m_company.company_name" & ChrW(13) & ChrW(10) &
+                "FROM              m_syohin LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                        m_hinsyu ON m_syohin.company_cd = m_hinsyu.company_cd AND m_syohin.hinsyu_cd = m_hinsyu.hinsyu_cd CROSS JOIN" & ChrW(13) & ChrW(10) &
+                "                        m_company" & ChrW(13) & ChrW(10) &
+                "WHERE             (m_syohin.company_cd = @com) AND (m_syohin.syohin_cd IN" & ChrW(13) & ChrW(10) &
+                "                            (SELECT            v_syohin_detail_1.syohin_id1" & ChrW(13) & ChrW(10) &
+                "                               FROM              v_syohin_detail AS v_syohin_detail_1 LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                       Buy ON Buy.company_cd = v_syohin_detail_1.company_cd AND Buy.Denno = v_syohin_detail_1.Denno AND Buy.den_toroku_dt = v_syohin_detail_1.den_toroku_dt LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                       t_seikyu AS t_seikyu_1 ON Buy.company_cd = t_seikyu_1.company_cd AND Buy.seikyu_no = t_seikyu_1.seikyu_no AND Buy.seikyu_reg_dt = t_seikyu_1.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                               WHERE             (v_syohin_detail_1.den_toroku_dt BETWEEN @zen_dt_s AND @dt_e) AND (v_syohin_detail_1.company_cd = @com) AND (t_seikyu_1.nyukin_kakutei_flg = '1')" & ChrW(13) & ChrW(10) &
+                "                               GROUP BY       v_syohin_detail_1.syohin_id1)) AND (m_company.company_cd = @com)" & ChrW(13) & ChrW(10) &
+                "GROUP BY      ISNULL(m_syohin.hinsyu_cd, N''), ISNULL(m_hinsyu.hinsyu_name, N''), m_syohin.syohin_cd, ISNULL(m_syohin.syohin_name, N''), m_syohin.juryo, m_company.company_name" & ChrW(13) & ChrW(10) &
+                "UNION ALL" & ChrW(13) & ChrW(10) &
+                "SELECT            '' AS Expr1, '' AS Expr2, 'zzzzzzzzzz' AS Expr3, '請求時値引' AS Expr4, 0 AS Expr5, 0 AS Expr6, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              t_seikyu AS t_seikyu_9" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             EXISTS" & ChrW(13) & ChrW(10) &
+                "                                                             (SELECT            seikyu_no, seikyu_reg_dt, company_cd" & ChrW(13) & ChrW(10) &
+                "                                                                FROM              Buy AS Buy_4" & ChrW(13) & ChrW(10) &
+                "                                                                WHERE             (company_cd = t_seikyu_9.company_cd) AND (seikyu_no = t_seikyu_9.seikyu_no) AND (seikyu_reg_dt = t_seikyu_9.seikyu_reg_dt) AND (t_seikyu_9.company_cd = @com) AND " & ChrW(13) & ChrW(10) &
+                "                                                                                        (den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (t_seikyu_9.nyukin_kakutei_flg = '1'))), 0) AS Expr7, 0 AS Expr8, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              t_seikyu AS t_seikyu_8" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             EXISTS" & ChrW(13) & ChrW(10) &
+                "                                                             (SELECT            seikyu_no, seikyu_reg_dt, company_cd" & ChrW(13) & ChrW(10) &
+                "                                                                FROM              Buy AS Buy_3" & ChrW(13) & ChrW(10) &
+                "                                                                WHERE             (company_cd = t_seikyu_8.company_cd) AND (seikyu_no = t_seikyu_8.seikyu_no) AND (seikyu_reg_dt = t_seikyu_8.seikyu_reg_dt) AND (t_seikyu_8.company_cd = @com) AND " & ChrW(13) & ChrW(10) &
+                "                                                                                        (den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (t_seikyu_8.nyukin_kakutei_flg = '1'))), 0) AS Expr9, '受付日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, company_name" & ChrW(13) & ChrW(10) &
+                "FROM              m_company AS m_company_1" & ChrW(13) & ChrW(10) &
+                "WHERE             (company_cd = @com) AND (ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              t_seikyu AS t_seikyu_7" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             EXISTS" & ChrW(13) & ChrW(10) &
+                "                                                             (SELECT            seikyu_no, seikyu_reg_dt, company_cd" & ChrW(13) & ChrW(10) &
+                "                                                                FROM              Buy AS Buy_2" & ChrW(13) & ChrW(10) &
+                "                                                                WHERE             (company_cd = t_seikyu_7.company_cd) AND (seikyu_no = t_seikyu_7.seikyu_no) AND (seikyu_reg_dt = t_seikyu_7.seikyu_reg_dt) AND (t_seikyu_7.company_cd = @com) AND " & ChrW(13) & ChrW(10) &
+                "                                                                                        (den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (t_seikyu_7.nyukin_kakutei_flg = '1'))), 0) <> 0)" & ChrW(13) & ChrW(10) &
                 "ORDER BY       cd1, cd2"
             Me._commandCollection(7).CommandType = Global.System.Data.CommandType.Text
             Me._commandCollection(7).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@dt_s", Global.System.Data.SqlDbType.VarChar, 1024, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Current, False, Nothing, "", "", ""))
@@ -647,48 +647,48 @@ Namespace Ds_syukeiTableAdapters
             Me._commandCollection(7).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@zen_dt_e", Global.System.Data.SqlDbType.DateTime, 8, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Current, False, Nothing, "", "", ""))
             Me._commandCollection(8) = New Global.System.Data.SqlClient.SqlCommand()
             Me._commandCollection(8).Connection = Me.Connection
-            Me._commandCollection(8).CommandText = "SELECT            ISNULL(m_syohin.hinsyu_cd, N'') AS cd1, ISNULL(m_hinsyu.hinsyu_name, N'') AS item1, m_syohin.syohin_cd AS cd2, ISNULL(m_syohin.syohin_name, N'') AS item2, m_syohin.juryo, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail.Syohin_su1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail.Denno = B.Denno AND v_syohin_detail.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu ON B.company_cd = t_seikyu.company_cd AND B.seikyu_no = t_seikyu.seikyu_no AND B.seikyu_reg_dt = t_seikyu.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail.print_flg = '1') AND (v_syohin_detail.hasou_dt IS NULL) " & CChar(13) & CChar(10) &
-                "                                                         AND (B.seikyu_print_flg = '0') AND (t_seikyu.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu.nyukin_kakutei_flg = '0')), 0) AS suryo, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_5.Syohin_amount1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_5 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_5.Denno = B.Denno AND v_syohin_detail_5.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_5.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_5 ON B.company_cd = t_seikyu_5.company_cd AND B.seikyu_no = t_seikyu_5.seikyu_no AND B.seikyu_reg_dt = t_seikyu_5.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail_5.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_5.print_flg = '1') AND " & CChar(13) & CChar(10) &
-                "                                                         (v_syohin_detail_5.hasou_dt IS NULL) AND (B.seikyu_print_flg = '0') AND (t_seikyu_5.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu_5.nyukin_kakutei_flg = '0')), 0) AS amount, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_3.Syohin_su1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_3 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_3.Denno = B.Denno AND v_syohin_detail_3.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_3.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_3 ON B.company_cd = t_seikyu_3.company_cd AND B.seikyu_no = t_seikyu_3.seikyu_no AND B.seikyu_reg_dt = t_seikyu_3.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_3.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_3.print_flg = '1') AND " & CChar(13) & CChar(10) &
-                "                                                         (v_syohin_detail_3.hasou_dt IS NULL) AND (B.seikyu_print_flg = '0') AND (t_seikyu_3.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu_3.nyukin_kakutei_flg = '0')), 0) AS suryo_z, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_2.Syohin_amount1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_2 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_2.Denno = B.Denno AND v_syohin_detail_2.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_2.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_2 ON B.company_cd = t_seikyu_2.company_cd AND B.seikyu_no = t_seikyu_2.seikyu_no AND B.seikyu_reg_dt = t_seikyu_2.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_2.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_2.print_flg = '1') AND " & CChar(13) & CChar(10) &
-                "                                                         (v_syohin_detail_2.hasou_dt IS NULL) AND (B.seikyu_print_flg = '0') AND (t_seikyu_2.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu_2.nyukin_kakutei_flg = '0')), 0) AS amount_z, '受付日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, m_company.company_name" & CChar(13) & CChar(10) &
-                "FROM              m_syohin LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                        m_hinsyu ON m_syohin.company_cd = m_hinsyu.company_cd AND m_syohin.hinsyu_cd = m_hinsyu.hinsyu_cd CROSS JOIN" & CChar(13) & CChar(10) &
-                "                        m_company" & CChar(13) & CChar(10) &
-                "WHERE             (m_syohin.company_cd = @com) AND (m_syohin.syohin_cd IN" & CChar(13) & CChar(10) &
-                "                            (SELECT            v_syohin_detail_1.syohin_id1" & CChar(13) & CChar(10) &
-                "                               FROM              v_syohin_detail AS v_syohin_detail_1 LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                       Buy ON Buy.company_cd = v_syohin_detail_1.company_cd AND Buy.Denno = v_syohin_detail_1.Denno AND Buy.den_toroku_dt = v_syohin_detail_1.den_toroku_dt LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                       t_seikyu AS t_seikyu_1 ON Buy.company_cd = t_seikyu_1.company_cd AND Buy.seikyu_no = t_seikyu_1.seikyu_no AND Buy.seikyu_reg_dt = t_seikyu_1.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                               WHERE             (v_syohin_detail_1.den_toroku_dt BETWEEN @zen_dt_s AND @dt_e) AND (v_syohin_detail_1.company_cd = @com) AND (v_syohin_detail_1.print_flg = '1') AND (v_syohin_detail_1.hasou_dt IS NULL) AND " & CChar(13) & CChar(10) &
-                "                                                       (Buy.seikyu_print_flg = '0') AND (t_seikyu_1.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                       t_seikyu_1.nyukin_kakutei_flg = '0')" & CChar(13) & CChar(10) &
-                "                               GROUP BY       v_syohin_detail_1.syohin_id1)) AND (m_company.company_cd = @com)" & CChar(13) & CChar(10) &
-                "GROUP BY      ISNULL(m_syohin.hinsyu_cd, N''), ISNULL(m_hinsyu.hinsyu_name, N''), m_syohin.syohin_cd, ISNULL(m_syohin.syohin_name, N''), m_syohin.juryo, m_company.company_name" & CChar(13) & CChar(10) &
+            Me._commandCollection(8).CommandText = "SELECT            ISNULL(m_syohin.hinsyu_cd, N'') AS cd1, ISNULL(m_hinsyu.hinsyu_name, N'') AS item1, m_syohin.syohin_cd AS cd2, ISNULL(m_syohin.syohin_name, N'') AS item2, m_syohin.juryo, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail.Syohin_su1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail.Denno = B.Denno AND v_syohin_detail.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu ON B.company_cd = t_seikyu.company_cd AND B.seikyu_no = t_seikyu.seikyu_no AND B.seikyu_reg_dt = t_seikyu.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail.print_flg = '1') AND (v_syohin_detail.hasou_dt IS NULL) " & ChrW(13) & ChrW(10) &
+                "                                                         AND (B.seikyu_print_flg = '0') AND (t_seikyu.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu.nyukin_kakutei_flg = '0')), 0) AS suryo, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_5.Syohin_amount1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_5 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_5.Denno = B.Denno AND v_syohin_detail_5.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_5.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_5 ON B.company_cd = t_seikyu_5.company_cd AND B.seikyu_no = t_seikyu_5.seikyu_no AND B.seikyu_reg_dt = t_seikyu_5.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail_5.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_5.print_flg = '1') AND " & ChrW(13) & ChrW(10) &
+                "                                                         (v_syohin_detail_5.hasou_dt IS NULL) AND (B.seikyu_print_flg = '0') AND (t_seikyu_5.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu_5.nyukin_kakutei_flg = '0')), 0) AS amount, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_3.Syohin_su1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_3 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_3.Denno = B.Denno AND v_syohin_detail_3.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_3.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_3 ON B.company_cd = t_seikyu_3.company_cd AND B.seikyu_no = t_seikyu_3.seikyu_no AND B.seikyu_reg_dt = t_seikyu_3.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_3.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_3.print_flg = '1') AND " & ChrW(13) & ChrW(10) &
+                "                                                         (v_syohin_detail_3.hasou_dt IS NULL) AND (B.seikyu_print_flg = '0') AND (t_seikyu_3.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu_3.nyukin_kakutei_flg = '0')), 0) AS suryo_z, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_2.Syohin_amount1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_2 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_2.Denno = B.Denno AND v_syohin_detail_2.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_2.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_2 ON B.company_cd = t_seikyu_2.company_cd AND B.seikyu_no = t_seikyu_2.seikyu_no AND B.seikyu_reg_dt = t_seikyu_2.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_2.syohin_id1 = m_syohin.syohin_cd) AND (v_syohin_detail_2.print_flg = '1') AND " & ChrW(13) & ChrW(10) &
+                "                                                         (v_syohin_detail_2.hasou_dt IS NULL) AND (B.seikyu_print_flg = '0') AND (t_seikyu_2.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu_2.nyukin_kakutei_flg = '0')), 0) AS amount_z, '受付日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, m_company.company_name" & ChrW(13) & ChrW(10) &
+                "FROM              m_syohin LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                        m_hinsyu ON m_syohin.company_cd = m_hinsyu.company_cd AND m_syohin.hinsyu_cd = m_hinsyu.hinsyu_cd CROSS JOIN" & ChrW(13) & ChrW(10) &
+                "                        m_company" & ChrW(13) & ChrW(10) &
+                "WHERE             (m_syohin.company_cd = @com) AND (m_syohin.syohin_cd IN" & ChrW(13) & ChrW(10) &
+                "                            (SELECT            v_syohin_detail_1.syohin_id1" & ChrW(13) & ChrW(10) &
+                "                               FROM              v_syohin_detail AS v_syohin_detail_1 LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                       Buy ON Buy.company_cd = v_syohin_detail_1.company_cd AND Buy.Denno = v_syohin_detail_1.Denno AND Buy.den_toroku_dt = v_syohin_detail_1.den_toroku_dt LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                       t_seikyu AS t_seikyu_1 ON Buy.company_cd = t_seikyu_1.company_cd AND Buy.seikyu_no = t_seikyu_1.seikyu_no AND Buy.seikyu_reg_dt = t_seikyu_1.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                               WHERE             (v_syohin_detail_1.den_toroku_dt BETWEEN @zen_dt_s AND @dt_e) AND (v_syohin_detail_1.company_cd = @com) AND (v_syohin_detail_1.print_flg = '1') AND (v_syohin_detail_1.hasou_dt IS NULL) AND " & ChrW(13) & ChrW(10) &
+                "                                                       (Buy.seikyu_print_flg = '0') AND (t_seikyu_1.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                       t_seikyu_1.nyukin_kakutei_flg = '0')" & ChrW(13) & ChrW(10) &
+                "                               GROUP BY       v_syohin_detail_1.syohin_id1)) AND (m_company.company_cd = @com)" & ChrW(13) & ChrW(10) &
+                "GROUP BY      ISNULL(m_syohin.hinsyu_cd, N''), ISNULL(m_hinsyu.hinsyu_name, N''), m_syohin.syohin_cd, ISNULL(m_syohin.syohin_name, N''), m_syohin.juryo, m_company.company_name" & ChrW(13) & ChrW(10) &
                 "ORDER BY       cd1, cd2"
             Me._commandCollection(8).CommandType = Global.System.Data.CommandType.Text
             Me._commandCollection(8).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@dt_s", Global.System.Data.SqlDbType.VarChar, 1024, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Current, False, Nothing, "", "", ""))
@@ -698,74 +698,74 @@ Namespace Ds_syukeiTableAdapters
             Me._commandCollection(8).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@zen_dt_e", Global.System.Data.SqlDbType.DateTime, 8, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Current, False, Nothing, "", "", ""))
             Me._commandCollection(9) = New Global.System.Data.SqlClient.SqlCommand()
             Me._commandCollection(9).Connection = Me.Connection
-            Me._commandCollection(9).CommandText = "SELECT            ISNULL(m_syohin.hinsyu_cd, N'') AS cd1, ISNULL(m_hinsyu.hinsyu_name, N'') AS item1, m_syohin.syohin_cd AS cd2, ISNULL(m_syohin.syohin_name, N'') AS item2, m_syohin.juryo, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail.Syohin_su1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail.Denno = B.Denno AND v_syohin_detail.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu ON B.company_cd = t_seikyu.company_cd AND B.seikyu_no = t_seikyu.seikyu_no AND B.seikyu_reg_dt = t_seikyu.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail.syohin_id1 = m_syohin.syohin_cd) AND (B.seikyu_print_flg <> '0') AND (t_seikyu.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu.nyukin_kakutei_flg = '0')), 0) AS suryo, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_5.Syohin_amount1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_5 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_5.Denno = B.Denno AND v_syohin_detail_5.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_5.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_5 ON B.company_cd = t_seikyu_5.company_cd AND B.seikyu_no = t_seikyu_5.seikyu_no AND B.seikyu_reg_dt = t_seikyu_5.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail_5.syohin_id1 = m_syohin.syohin_cd) AND (B.seikyu_print_flg <> '0') AND " & CChar(13) & CChar(10) &
-                "                                                         (t_seikyu_5.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu_5.nyukin_kakutei_flg = '0')), 0) AS amount, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_3.Syohin_su1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_3 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_3.Denno = B.Denno AND v_syohin_detail_3.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_3.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_3 ON B.company_cd = t_seikyu_3.company_cd AND B.seikyu_no = t_seikyu_3.seikyu_no AND B.seikyu_reg_dt = t_seikyu_3.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_3.syohin_id1 = m_syohin.syohin_cd) AND (B.seikyu_print_flg <> '0') AND " & CChar(13) & CChar(10) &
-                "                                                         (t_seikyu_3.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu_3.nyukin_kakutei_flg = '0')), 0) AS suryo_z, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(v_syohin_detail_2.Syohin_amount1) AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              v_syohin_detail AS v_syohin_detail_2 INNER JOIN" & CChar(13) & CChar(10) &
-                "                                                         Buy AS B ON v_syohin_detail_2.Denno = B.Denno AND v_syohin_detail_2.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_2.company_cd = B.company_cd LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu AS t_seikyu_2 ON B.company_cd = t_seikyu_2.company_cd AND B.seikyu_no = t_seikyu_2.seikyu_no AND B.seikyu_reg_dt = t_seikyu_2.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_2.syohin_id1 = m_syohin.syohin_cd) AND (B.seikyu_print_flg <> '0') AND " & CChar(13) & CChar(10) &
-                "                                                         (t_seikyu_2.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                         t_seikyu_2.nyukin_kakutei_flg = '0')), 0) AS amount_z, '受付日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, m_company.company_name" & CChar(13) & CChar(10) &
-                "FROM              m_syohin LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                        m_hinsyu ON m_syohin.company_cd = m_hinsyu.company_cd AND m_syohin.hinsyu_cd = m_hinsyu.hinsyu_cd CROSS JOIN" & CChar(13) & CChar(10) &
-                "                        m_company" & CChar(13) & CChar(10) &
-                "WHERE             (m_syohin.company_cd = @com) AND (m_syohin.syohin_cd IN" & CChar(13) & CChar(10) &
-                "                            (SELECT            v_syohin_detail_1.syohin_id1" & CChar(13) & CChar(10) &
-                "                               FROM              v_syohin_detail AS v_syohin_detail_1 LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                       Buy ON Buy.company_cd = v_syohin_detail_1.company_cd AND Buy.Denno = v_syohin_detail_1.Denno AND Buy.den_toroku_dt = v_syohin_detail_1.den_toroku_dt LEFT OUTER JOIN" & CChar(13) & CChar(10) &
-                "                                                       t_seikyu AS t_seikyu_1 ON Buy.company_cd = t_seikyu_1.company_cd AND Buy.seikyu_no = t_seikyu_1.seikyu_no AND Buy.seikyu_reg_dt = t_seikyu_1.seikyu_reg_dt" & CChar(13) & CChar(10) &
-                "                               WHERE             (v_syohin_detail_1.den_toroku_dt BETWEEN @zen_dt_s AND @dt_e) AND (v_syohin_detail_1.company_cd = @com) AND (Buy.seikyu_print_flg <> '0') AND (t_seikyu_1.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                       t_seikyu_1.nyukin_kakutei_flg = '0')" & CChar(13) & CChar(10) &
-                "                               GROUP BY       v_syohin_detail_1.syohin_id1)) AND (m_company.company_cd = @com)" & CChar(13) & CChar(10) &
-                "GROUP BY      ISNULL(m_syohin.hinsyu_cd, N''), ISNULL(m_hinsyu.hinsyu_name, N''), m_syohin.syohin_cd, ISNULL(m_syohin.syohin_name, N''), m_syohin.juryo, m_company.company_name" & CChar(13) & CChar(10) &
-                "UNION ALL" & CChar(13) & CChar(10) &
-                "SELECT            '' AS Expr1, '' AS Expr2, 'zzzzzzzzzz' AS Expr3, '請求時値引' AS Expr4, 0 AS Expr5, 0 AS Expr6, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              t_seikyu AS t_seikyu_9" & CChar(13) & CChar(10) &
-                "                                 WHERE             EXISTS" & CChar(13) & CChar(10) &
-                "                                                             (SELECT            seikyu_no, seikyu_reg_dt, company_cd" & CChar(13) & CChar(10) &
-                "                                                                FROM              Buy AS Buy_4" & CChar(13) & CChar(10) &
-                "                                                                WHERE             (company_cd = t_seikyu_9.company_cd) AND (seikyu_no = t_seikyu_9.seikyu_no) AND (seikyu_reg_dt = t_seikyu_9.seikyu_reg_dt) AND (t_seikyu_9.company_cd = @com) AND " & CChar(13) & CChar(10) &
-                "                                                                                        (den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (seikyu_print_flg <> '0') AND (t_seikyu_9.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                                                        t_seikyu_9.nyukin_kakutei_flg = '0'))), 0) AS Expr7, 0 AS Expr8, ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              t_seikyu AS t_seikyu_8" & CChar(13) & CChar(10) &
-                "                                 WHERE             EXISTS" & CChar(13) & CChar(10) &
-                "                                                             (SELECT            seikyu_no, seikyu_reg_dt, company_cd" & CChar(13) & CChar(10) &
-                "                                                                FROM              Buy AS Buy_3" & CChar(13) & CChar(10) &
-                "                                                                WHERE             (company_cd = t_seikyu_8.company_cd) AND (seikyu_no = t_seikyu_8.seikyu_no) AND (seikyu_reg_dt = t_seikyu_8.seikyu_reg_dt) AND (t_seikyu_8.company_cd = @com) AND " & CChar(13) & CChar(10) &
-                "                                                                                        (den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (seikyu_print_flg <> '0') AND (t_seikyu_8.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                                                        t_seikyu_8.nyukin_kakutei_flg = '0'))), 0) AS Expr9, '受付日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, company_name" & CChar(13) & CChar(10) &
-                "FROM              m_company AS m_company_1" & CChar(13) & CChar(10) &
-                "WHERE             (company_cd = @com) AND (ISNULL" & CChar(13) & CChar(10) &
-                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & CChar(13) & CChar(10) &
-                "                                 FROM              t_seikyu AS t_seikyu_7" & CChar(13) & CChar(10) &
-                "                                 WHERE             EXISTS" & CChar(13) & CChar(10) &
-                "                                                             (SELECT            seikyu_no, seikyu_reg_dt, company_cd" & CChar(13) & CChar(10) &
-                "                                                                FROM              Buy AS Buy_2" & CChar(13) & CChar(10) &
-                "                                                                WHERE             (company_cd = t_seikyu_7.company_cd) AND (seikyu_no = t_seikyu_7.seikyu_no) AND (seikyu_reg_dt = t_seikyu_7.seikyu_reg_dt) AND (t_seikyu_7.company_cd = @com) AND " & CChar(13) & CChar(10) &
-                "                                                                                        (den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (seikyu_print_flg <> '0') AND (t_seikyu_7.nyukin_kakutei_flg IS NULL OR" & CChar(13) & CChar(10) &
-                "                                                                                        t_seikyu_7.nyukin_kakutei_flg = '0'))), 0) <> 0)" & CChar(13) & CChar(10) &
+            Me._commandCollection(9).CommandText = "SELECT            ISNULL(m_syohin.hinsyu_cd, N'') AS cd1, ISNULL(m_hinsyu.hinsyu_name, N'') AS item1, m_syohin.syohin_cd AS cd2, ISNULL(m_syohin.syohin_name, N'') AS item2, m_syohin.juryo, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail.Syohin_su1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail.Denno = B.Denno AND v_syohin_detail.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu ON B.company_cd = t_seikyu.company_cd AND B.seikyu_no = t_seikyu.seikyu_no AND B.seikyu_reg_dt = t_seikyu.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail.syohin_id1 = m_syohin.syohin_cd) AND (B.seikyu_print_flg <> '0') AND (t_seikyu.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu.nyukin_kakutei_flg = '0')), 0) AS suryo, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_5.Syohin_amount1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_5 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_5.Denno = B.Denno AND v_syohin_detail_5.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_5.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_5 ON B.company_cd = t_seikyu_5.company_cd AND B.seikyu_no = t_seikyu_5.seikyu_no AND B.seikyu_reg_dt = t_seikyu_5.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (v_syohin_detail_5.syohin_id1 = m_syohin.syohin_cd) AND (B.seikyu_print_flg <> '0') AND " & ChrW(13) & ChrW(10) &
+                "                                                         (t_seikyu_5.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu_5.nyukin_kakutei_flg = '0')), 0) AS amount, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_3.Syohin_su1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_3 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_3.Denno = B.Denno AND v_syohin_detail_3.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_3.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_3 ON B.company_cd = t_seikyu_3.company_cd AND B.seikyu_no = t_seikyu_3.seikyu_no AND B.seikyu_reg_dt = t_seikyu_3.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_3.syohin_id1 = m_syohin.syohin_cd) AND (B.seikyu_print_flg <> '0') AND " & ChrW(13) & ChrW(10) &
+                "                                                         (t_seikyu_3.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu_3.nyukin_kakutei_flg = '0')), 0) AS suryo_z, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(v_syohin_detail_2.Syohin_amount1) AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              v_syohin_detail AS v_syohin_detail_2 INNER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         Buy AS B ON v_syohin_detail_2.Denno = B.Denno AND v_syohin_detail_2.den_toroku_dt = B.den_toroku_dt AND v_syohin_detail_2.company_cd = B.company_cd LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu AS t_seikyu_2 ON B.company_cd = t_seikyu_2.company_cd AND B.seikyu_no = t_seikyu_2.seikyu_no AND B.seikyu_reg_dt = t_seikyu_2.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             (B.company_cd = @com) AND (B.den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (v_syohin_detail_2.syohin_id1 = m_syohin.syohin_cd) AND (B.seikyu_print_flg <> '0') AND " & ChrW(13) & ChrW(10) &
+                "                                                         (t_seikyu_2.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                         t_seikyu_2.nyukin_kakutei_flg = '0')), 0) AS amount_z, '受付日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, m_company.company_name" & ChrW(13) & ChrW(10) &
+                "FROM              m_syohin LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                        m_hinsyu ON m_syohin.company_cd = m_hinsyu.company_cd AND m_syohin.hinsyu_cd = m_hinsyu.hinsyu_cd CROSS JOIN" & ChrW(13) & ChrW(10) &
+                "                        m_company" & ChrW(13) & ChrW(10) &
+                "WHERE             (m_syohin.company_cd = @com) AND (m_syohin.syohin_cd IN" & ChrW(13) & ChrW(10) &
+                "                            (SELECT            v_syohin_detail_1.syohin_id1" & ChrW(13) & ChrW(10) &
+                "                               FROM              v_syohin_detail AS v_syohin_detail_1 LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                       Buy ON Buy.company_cd = v_syohin_detail_1.company_cd AND Buy.Denno = v_syohin_detail_1.Denno AND Buy.den_toroku_dt = v_syohin_detail_1.den_toroku_dt LEFT OUTER JOIN" & ChrW(13) & ChrW(10) &
+                "                                                       t_seikyu AS t_seikyu_1 ON Buy.company_cd = t_seikyu_1.company_cd AND Buy.seikyu_no = t_seikyu_1.seikyu_no AND Buy.seikyu_reg_dt = t_seikyu_1.seikyu_reg_dt" & ChrW(13) & ChrW(10) &
+                "                               WHERE             (v_syohin_detail_1.den_toroku_dt BETWEEN @zen_dt_s AND @dt_e) AND (v_syohin_detail_1.company_cd = @com) AND (Buy.seikyu_print_flg <> '0') AND (t_seikyu_1.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                       t_seikyu_1.nyukin_kakutei_flg = '0')" & ChrW(13) & ChrW(10) &
+                "                               GROUP BY       v_syohin_detail_1.syohin_id1)) AND (m_company.company_cd = @com)" & ChrW(13) & ChrW(10) &
+                "GROUP BY      ISNULL(m_syohin.hinsyu_cd, N''), ISNULL(m_hinsyu.hinsyu_name, N''), m_syohin.syohin_cd, ISNULL(m_syohin.syohin_name, N''), m_syohin.juryo, m_company.company_name" & ChrW(13) & ChrW(10) &
+                "UNION ALL" & ChrW(13) & ChrW(10) &
+                "SELECT            '' AS Expr1, '' AS Expr2, 'zzzzzzzzzz' AS Expr3, '請求時値引' AS Expr4, 0 AS Expr5, 0 AS Expr6, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              t_seikyu AS t_seikyu_9" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             EXISTS" & ChrW(13) & ChrW(10) &
+                "                                                             (SELECT            seikyu_no, seikyu_reg_dt, company_cd" & ChrW(13) & ChrW(10) &
+                "                                                                FROM              Buy AS Buy_4" & ChrW(13) & ChrW(10) &
+                "                                                                WHERE             (company_cd = t_seikyu_9.company_cd) AND (seikyu_no = t_seikyu_9.seikyu_no) AND (seikyu_reg_dt = t_seikyu_9.seikyu_reg_dt) AND (t_seikyu_9.company_cd = @com) AND " & ChrW(13) & ChrW(10) &
+                "                                                                                        (den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (seikyu_print_flg <> '0') AND (t_seikyu_9.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                                                        t_seikyu_9.nyukin_kakutei_flg = '0'))), 0) AS Expr7, 0 AS Expr8, ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              t_seikyu AS t_seikyu_8" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             EXISTS" & ChrW(13) & ChrW(10) &
+                "                                                             (SELECT            seikyu_no, seikyu_reg_dt, company_cd" & ChrW(13) & ChrW(10) &
+                "                                                                FROM              Buy AS Buy_3" & ChrW(13) & ChrW(10) &
+                "                                                                WHERE             (company_cd = t_seikyu_8.company_cd) AND (seikyu_no = t_seikyu_8.seikyu_no) AND (seikyu_reg_dt = t_seikyu_8.seikyu_reg_dt) AND (t_seikyu_8.company_cd = @com) AND " & ChrW(13) & ChrW(10) &
+                "                                                                                        (den_toroku_dt BETWEEN @zen_dt_s AND @zen_dt_e) AND (seikyu_print_flg <> '0') AND (t_seikyu_8.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                                                        t_seikyu_8.nyukin_kakutei_flg = '0'))), 0) AS Expr9, '受付日' AS dt_name, @dt_s AS dt_s, @dt_e AS dt_e, company_name" & ChrW(13) & ChrW(10) &
+                "FROM              m_company AS m_company_1" & ChrW(13) & ChrW(10) &
+                "WHERE             (company_cd = @com) AND (ISNULL" & ChrW(13) & ChrW(10) &
+                "                            ((SELECT            SUM(nebiki_amount) * - 1 AS Expr1" & ChrW(13) & ChrW(10) &
+                "                                 FROM              t_seikyu AS t_seikyu_7" & ChrW(13) & ChrW(10) &
+                "                                 WHERE             EXISTS" & ChrW(13) & ChrW(10) &
+                "                                                             (SELECT            seikyu_no, seikyu_reg_dt, company_cd" & ChrW(13) & ChrW(10) &
+                "                                                                FROM              Buy AS Buy_2" & ChrW(13) & ChrW(10) &
+                "                                                                WHERE             (company_cd = t_seikyu_7.company_cd) AND (seikyu_no = t_seikyu_7.seikyu_no) AND (seikyu_reg_dt = t_seikyu_7.seikyu_reg_dt) AND (t_seikyu_7.company_cd = @com) AND " & ChrW(13) & ChrW(10) &
+                "                                                                                        (den_toroku_dt BETWEEN @dt_s AND @dt_e) AND (seikyu_print_flg <> '0') AND (t_seikyu_7.nyukin_kakutei_flg IS NULL OR" & ChrW(13) & ChrW(10) &
+                "                                                                                        t_seikyu_7.nyukin_kakutei_flg = '0'))), 0) <> 0)" & ChrW(13) & ChrW(10) &
                 "ORDER BY       cd1, cd2"
             Me._commandCollection(9).CommandType = Global.System.Data.CommandType.Text
             Me._commandCollection(9).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@dt_s", Global.System.Data.SqlDbType.VarChar, 1024, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Current, False, Nothing, "", "", ""))

@@ -46,6 +46,7 @@ namespace GrapeCity.Win.Calendar
     {
         public SubStyle() { }
         public SubStyle(Color backColor, Color foreColor, bool bold, bool underline) { BackColor = backColor; ForeColor = foreColor; }
+        public SubStyle(Color backColor, Color foreColor, Color lineColor, bool bold, bool underline) { BackColor = backColor; ForeColor = foreColor; }
         public Color BackColor { get; set; }
         public Color ForeColor { get; set; }
     }
@@ -172,6 +173,7 @@ namespace GrapeCity.Win.Calendar
         public int RokuyouFontScale { get; set; }
         public bool ShowZoomButton { get; set; }
         public bool ShowNotes { get; set; }
+        public bool ShowWeekNumber { get => ShowWeekNumbers; set => ShowWeekNumbers = value; }
         public bool WeekNumberSelect { get; set; }
         public bool WeekTitleSelect { get; set; }
         public bool EnableScrollAnimation { get; set; }

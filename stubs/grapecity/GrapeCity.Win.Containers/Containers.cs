@@ -59,7 +59,7 @@ namespace GrapeCity.Win.Containers
     public class GcTabControl : TabControl, ISupportInitialize
     {
         readonly List<TabPage> pages = new List<TabPage>();
-        TabStyle tabStyle;
+        TabStyle tabStyle = new TabStyle();
 
         public new TabAppearance Appearance { get; set; }
         public new TabSizeMode SizeMode
@@ -119,10 +119,15 @@ namespace GrapeCity.Win.Containers
         {
             bool present = TabPages.Contains(page);
             if (show == present) return;
-            if (!show) { TabPages.Remove(page); return; }
-            int before = pages.IndexOf(page), at = 0;
-            foreach (TabPage t in TabPages) { if (pages.IndexOf(t) < before) at++; }
-            TabPages.Insert(at, page);
+            var sel = SelectedTab;
+            if (!show) TabPages.Remove(page);
+            else
+            {
+                int before = pages.IndexOf(page), at = 0;
+                foreach (TabPage t in TabPages) { if (pages.IndexOf(t) < before) at++; }
+                TabPages.Insert(at, page);
+            }
+            if (sel != null && sel != page && TabPages.Contains(sel) && SelectedTab != sel) SelectedTab = sel;
         }
 
         protected override void OnDeselecting(System.Windows.Forms.TabControlCancelEventArgs e)

@@ -70,7 +70,11 @@ namespace GrapeCity.Win.MultiRow
             {
                 var t = GcMultiRow?.Template;
                 var s = style.Resolve(t);
-                if (t != null) s = s.Over(Section is Row ? t.RowsDefaultCellStyle : null).Over(t.DefaultCellStyle);
+                if (t != null)
+                {
+                    var sec = Section is Row ? t.RowsDefaultCellStyle : Section is ColumnHeaderSection ? t.ColumnHeadersDefaultCellStyle : Section is ColumnFooterSection ? t.ColumnFootersDefaultCellStyle : null;
+                    s = s.Over(Section?.DefaultCellStyle).Over(sec).Over(t.DefaultCellStyle);
+                }
                 return s;
             }
         }
@@ -261,8 +265,23 @@ namespace GrapeCity.Win.MultiRow
     }
 
     // What a SummaryCell shows: a total over the rows, or an expression over cells.
-    public abstract class CalculationBase
+    public interface ICalculation
     {
+        object Calculate(CalculationContext context);
+        object Clone();
+    }
+
+    public class CalculationContext
+    {
+        public CalculationContext(GcMultiRow grid, Section section) { GcMultiRow = grid; Section = section; }
+        public GcMultiRow GcMultiRow { get; }
+        public Section Section { get; }
+    }
+
+    public abstract class CalculationBase : ICalculation
+    {
+        public object Calculate(CalculationContext context) => Evaluate(context.GcMultiRow, context.Section);
+        public object Clone() => MemberwiseClone();
         internal abstract object Evaluate(GcMultiRow grid, Section section);
     }
 
@@ -346,11 +365,11 @@ namespace GrapeCity.Win.MultiRow
 
     public class SummaryCell : Cell
     {
-        public CalculationBase Calculation { get; set; }
+        public ICalculation Calculation { get; set; }
         public override bool IsEditable => false;
         public override object Value
         {
-            get => Calculation != null ? Calculation.Evaluate(GcMultiRow, Section) : base.Value;
+            get => Calculation != null ? Calculation.Calculate(new CalculationContext(GcMultiRow, Section)) : base.Value;
             set => base.Value = value;
         }
     }
@@ -369,6 +388,8 @@ namespace GrapeCity.Win.MultiRow
     {
         public Section() { Cells = new CellCollection(this); }
         public CellCollection Cells { get; }
+        public Cell this[string cellName] => Cells[cellName];
+        public Cell this[int cellIndex] => Cells[cellIndex];
         public string Name { get; set; }
         public int Height { get; set; }
         public int Width { get; set; }
@@ -376,6 +397,7 @@ namespace GrapeCity.Win.MultiRow
         public Border Border { get; set; }
         public CellStyle DefaultCellStyle { get; set; }
         public bool Visible { get; set; } = true;
+        public bool Modified { get; set; }
         public GcMultiRow Owner { get; internal set; }
 
         internal T CloneSection<T>(GcMultiRow owner) where T : Section, new()
@@ -392,7 +414,6 @@ namespace GrapeCity.Win.MultiRow
     public class Row : Section
     {
         public int Index => Owner == null ? -1 : Owner.Rows.IndexOf(this);
-        public bool Modified { get; set; }
         public bool Selected { get; set; }
         public bool IsNewRow { get; internal set; }
         public object DataBoundItem { get; internal set; }
@@ -413,6 +434,11 @@ namespace GrapeCity.Win.MultiRow
         public CellStyle DefaultCellStyle { get; set; }
         public CellStyle RowsDefaultCellStyle { get; set; }
         public CellStyle RowsDefaultHeaderCellStyle { get; set; }
+        public CellStyle AlternatingRowsDefaultCellStyle { get; set; }
+        public CellStyle ColumnHeadersDefaultCellStyle { get; set; }
+        public CellStyle ColumnHeadersDefaultHeaderCellStyle { get; set; }
+        public CellStyle ColumnFootersDefaultCellStyle { get; set; }
+        public CellStyle ColumnFootersDefaultHeaderCellStyle { get; set; }
         public int Width { get; set; }
         public int Height { get; set; }
         public int ColumnHeaderHeight { get; set; }

@@ -90,6 +90,7 @@ namespace GrapeCity.Win.MultiRow
     {
         public static MultiRowAction MoveToNextCell { get; } = new DelegateAction(g => g.MoveCell(1));
         public static MultiRowAction MoveToPreviousCell { get; } = new DelegateAction(g => g.MoveCell(-1));
+        public static MultiRowAction MoveToNextCellThenControl { get; } = new DelegateAction(g => { if (!g.MoveCell(1)) g.Parent?.SelectNextControl(g, true, true, true, true); });
     }
 
     public static class EditingActions
@@ -369,8 +370,8 @@ namespace GrapeCity.Win.MultiRow
             set { if (value.RowIndex >= 0) AutoScrollPosition = new Point(-AutoScrollPosition.X, value.RowIndex * RowHeight); Invalidate(); }
         }
 
-        public Rectangle GetCellDisplayRectangle(int rowIndex, string cellName) => CellRect(rowIndex, Rows[rowIndex].Cells[cellName]);
-        public Rectangle GetCellDisplayRectangle(int rowIndex, int cellIndex) => CellRect(rowIndex, Rows[rowIndex].Cells[cellIndex]);
+        public Rectangle GetCellDisplayRectangle(int rowIndex, string cellName, bool cutOverflow = false) => CellRect(rowIndex, Rows[rowIndex].Cells[cellName]);
+        public Rectangle GetCellDisplayRectangle(int rowIndex, int cellIndex, bool cutOverflow = false) => CellRect(rowIndex, Rows[rowIndex].Cells[cellIndex]);
 
         Rectangle CellRect(int rowIndex, Cell c)
         {
@@ -427,17 +428,18 @@ namespace GrapeCity.Win.MultiRow
             else if (top + RowHeight > y + ClientSize.Height) AutoScrollPosition = new Point(-AutoScrollPosition.X, top + RowHeight - ClientSize.Height);
         }
 
-        internal void MoveCell(int step)
+        internal bool MoveCell(int step)
         {
-            if (Rows.Count == 0) return;
+            if (Rows.Count == 0) return false;
             var order = new List<(int r, int c)>();
             for (int r = 0; r < Rows.Count; r++)
                 foreach (var c in Rows[r].Cells.Where(x => x.Visible && x.Selectable && x.TabStop && x.Enabled && !(x is HeaderCell) && !(x is LabelCell)).OrderBy(x => x.TabIndex))
                     order.Add((r, c.CellIndex));
-            if (order.Count == 0) return;
-            int i = order.FindIndex(p => p.r == current.RowIndex && p.c == current.CellIndex);
-            i = Math.Max(0, Math.Min(order.Count - 1, i + step));
+            if (order.Count == 0) return false;
+            int i = order.FindIndex(p => p.r == current.RowIndex && p.c == current.CellIndex) + step;
+            if (i < 0 || i >= order.Count) return false;
             MoveTo(order[i].r, order[i].c);
+            return true;
         }
 
         void BeginEditIfNeeded()

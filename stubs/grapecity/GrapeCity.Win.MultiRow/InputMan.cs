@@ -53,7 +53,7 @@ namespace GrapeCity.Win.MultiRow.InputMan
         public AutoCompleteMatchingMode MatchingMode { get; set; }
     }
 
-    public class DropDownSettings
+    public class DropDown
     {
         public bool AllowDrop { get; set; } = true;
         public bool AutoDropDown { get; set; }
@@ -77,7 +77,7 @@ namespace GrapeCity.Win.MultiRow.InputMan
         public GcTextBoxCell(bool initialize) { }
         public bool HighlightText { get; set; }
         public int MaxLength { get; set; }
-        public DropDownSettings DropDown { get; } = new DropDownSettings();
+        public DropDown DropDown { get; } = new DropDown();
         public AutoCompleteSettings AutoComplete { get; } = new AutoCompleteSettings();
         public AutoCompleteMode AutoCompleteMode { get; set; }
         public AutoCompleteSource AutoCompleteSource { get; set; }
@@ -96,7 +96,7 @@ namespace GrapeCity.Win.MultiRow.InputMan
     {
         public int MaxDigits { get; set; } = 9;
         public int MinDigits { get; set; } = 1;
-        public int GroupSizes { get; set; }
+        public int[] GroupSizes { get; set; }
     }
 
     public class NumberDecimalPartField : Field
@@ -113,7 +113,7 @@ namespace GrapeCity.Win.MultiRow.InputMan
 
     public abstract class DisplayField { public string Text { get; set; } }
     public class NumberSignDisplayField : DisplayField { }
-    public class NumberIntegerPartDisplayField : DisplayField { public int GroupSizes { get; set; } }
+    public class NumberIntegerPartDisplayField : DisplayField { public int[] GroupSizes { get; set; } }
     public class NumberDecimalPartDisplayField : DisplayField { }
     public class NumberDecimalSeparatorDisplayField : DisplayField { }
     public class DateYearDisplayField : DisplayField { public bool ShowLeadingZero { get; set; } }
@@ -141,11 +141,13 @@ namespace GrapeCity.Win.MultiRow.InputMan
                 var d = ToDecimal(Value);
                 if (d == null) return Format(Value);
                 if (!string.IsNullOrEmpty(InheritedStyle.Format)) return Format(d.Value);
-                var fmt = (DisplayFields.OfType<NumberIntegerPartDisplayField>().Any(f => f.GroupSizes > 0) || Fields.IntegerPart.GroupSizes > 0 ? "#,0" : "0")
+                var fmt = (DisplayFields.OfType<NumberIntegerPartDisplayField>().Any(f => Grouped(f.GroupSizes)) || Grouped(Fields.IntegerPart.GroupSizes) ? "#,0" : "0")
                     + (Fields.DecimalPart.MaxDigits > 0 ? "." + new string('0', Fields.DecimalPart.MinDigits) + new string('#', Math.Max(0, Fields.DecimalPart.MaxDigits - Fields.DecimalPart.MinDigits)) : "");
                 return d.Value.ToString(fmt, CultureInfo.CurrentCulture);
             }
         }
+
+        static bool Grouped(int[] sizes) => sizes != null && sizes.Length > 0 && sizes[0] > 0;
 
         internal static decimal? ToDecimal(object v)
         {
@@ -264,7 +266,7 @@ namespace GrapeCity.Win.MultiRow.InputMan
 
     public class SubItemCollection : List<SubItem>
     {
-        public void AddRange(SubItem[] items) { base.AddRange(items); }
+        public void AddRange(object[] items) { foreach (var o in items) Add(o as SubItem ?? new SubItem(o)); }
     }
 
     public class ListItem
@@ -323,11 +325,12 @@ namespace GrapeCity.Win.MultiRow.InputMan
         public ListColumnCollection ListColumns { get; } = new ListColumnCollection();
         public List<ItemTemplate> ListItemTemplates { get; } = new List<ItemTemplate>();
         public ListHeaderPane ListHeaderPane { get; } = new ListHeaderPane();
-        public DropDownSettings DropDown { get; } = new DropDownSettings();
+        public DropDown DropDown { get; } = new DropDown();
         public AutoCompleteSettings AutoComplete { get; } = new AutoCompleteSettings();
         public AutoCompleteMode AutoCompleteMode { get; set; }
         public AutoCompleteSource AutoCompleteSource { get; set; }
         public ComboBoxStyle DropDownStyle { get; set; } = ComboBoxStyle.DropDown;
+        public FlatStyle FlatStyle { get; set; }
         public int DropDownMaxHeight { get; set; }
         public bool HighlightText { get; set; }
         public int MaxLength { get; set; }

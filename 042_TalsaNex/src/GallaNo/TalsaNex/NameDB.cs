@@ -273,11 +273,6 @@ namespace GallaNo.TalsaNex
 			return this.SearchName(eAttr, nJis5, vSearchName, eNameSearchMode, null, -1L);
 		}
 
-		public long SearchName(TdbAttrConst eAttr, long nJis5, string vSearchName, long nSearchLimit)
-		{
-			return this.SearchName(eAttr, nJis5, vSearchName, TdbSearchModeConst.tdbSmcForward, null, nSearchLimit);
-		}
-
 		public long SearchName(TdbAttrConst eAttr, long nJis5, string vSearchName)
 		{
 			return this.SearchName(eAttr, nJis5, vSearchName, TdbSearchModeConst.tdbSmcForward, null, -1L);

@@ -1,0 +1,143 @@
+Imports FarPoint.Win.Spread
+Imports Xunit
+
+''' <summary>The master screens of the 基本情報 menu, each opened as the menu opens it and saved through its own button.</summary>
+Public Class MasterTest
+
+    Friend Shared Function Find(Of T As Control)(form As Control, name As String) As T
+        Return DirectCast(form.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>Types a value into a grid cell as a user does: edit mode on, text, edit mode off.</summary>
+    Friend Shared Sub Type(grid As FpSpread, row As Integer, col As Integer, text As String)
+        grid.ActiveSheet.SetActiveCell(row, col)
+        grid.EditMode = True
+        grid.EditingControl.Text = text
+        grid.EditMode = False
+    End Sub
+
+    Friend Shared Sub Press(form As Control, name As String)
+        DirectCast(form.Controls.Find(name, True)(0), IButtonControl).PerformClick()
+    End Sub
+
+    ''' <summary>Opens a menu screen as 037's menu does: the shared settings handed over through SetValue.</summary>
+    Friend Shared Function Open(Of T As {Form, cls.If_plugin, New})(company As String) As T
+        ProgramSettings.PointAtTestDatabase("kihon", "TAKUHAIConnectionString")
+        Dim glovals As Object = New cls.Cls_GlovalValiable With {.gs_company = company}
+        Dim form As New T
+        form.SetValue(glovals)
+        form.Show()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    <Fact>
+    Public Sub PriorityIsAddedAndRenamed()
+        Dim messages = Dialogs.CollectMessages()
+        Using form = Open(Of kihon.Frm_priority)("821")
+            Dim grid = Find(Of FpSpread)(form, "fp_list")
+            Type(grid, 0, 0, "1")
+            Type(grid, 0, 1, "最重要")
+            Type(grid, 0, 2, "#FF0000")
+            Press(form, "cb_update")
+            Type(grid, 0, 1, "重要")
+            Press(form, "cb_update")
+        End Using
+        Dim rows = Db.Rows("SELECT priority_cd, priority_name, colorcd FROM m_priority WHERE company_cd = '821'")
+        Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal("重要", rows.Rows(0)("priority_name"))
+        Assert.Equal("#FF0000", rows.Rows(0)("colorcd"))
+    End Sub
+
+    <Fact>
+    Public Sub PriorityCodeMustBeUnique()
+        Dim messages = Dialogs.CollectMessages()
+        Using form = Open(Of kihon.Frm_priority)("822")
+            Dim grid = Find(Of FpSpread)(form, "fp_list")
+            Type(grid, 0, 0, "1")
+            Type(grid, 0, 1, "A")
+            Press(form, "cb_detail_add")
+            Type(grid, 1, 0, "1")
+            Type(grid, 1, 1, "B")
+            Press(form, "cb_update")
+            grid.ActiveSheet.RowCount = 0
+        End Using
+        Assert.Contains("2行目のコードは既に使用されています。", messages)
+        Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM m_priority WHERE company_cd = '822'")))
+    End Sub
+
+    <Fact>
+    Public Sub ProductClassIsSaved()
+        Dim messages = Dialogs.CollectMessages()
+        Using form = Open(Of kihon.Frm_syo_bunrui)("823")
+            Dim grid = Find(Of FpSpread)(form, "fp_list")
+            Type(grid, 0, 0, "A01")
+            Type(grid, 0, 1, "果物")
+            Press(form, "cb_update")
+        End Using
+        Assert.Equal("果物", Db.Scalar("SELECT hinsyu_name FROM m_hinsyu WHERE company_cd = '823' AND hinsyu_cd = 'A01'"))
+    End Sub
+
+    <Fact>
+    Public Sub FeesAreAddedWithNewIdsAndDeleted()
+        Db.Exec("DELETE FROM m_soryo")
+        Db.Exec("INSERT INTO m_soryo (soryo, id) VALUES (500, 7)")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = Open(Of kihon.Frm_soryo)("001")
+            Dim grid = Find(Of FpSpread)(form, "fp_list")
+            Type(grid, 1, 0, "800")
+            Press(form, "cb_update")
+            grid.ActiveSheet.SetActiveCell(0, 0)
+            Press(form, "cb_detail_delete")
+        End Using
+        Dim rows = Db.Rows("SELECT soryo, id FROM m_soryo")
+        Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal(800, CInt(rows.Rows(0)("soryo")))
+        Assert.Equal(8, CInt(rows.Rows(0)("id")))
+    End Sub
+
+    <Fact>
+    Public Sub CustomerClassesOfBothTabsAreSaved()
+        Dim messages = Dialogs.CollectMessages()
+        Using form = Open(Of kihon.Frm_cust_bunrui)("825")
+            Dim grid = Find(Of FpSpread)(form, "fp_list")
+            Type(grid, 0, 0, "常連")
+            Type(grid, 0, 3, "J")
+            Press(form, "cb_update")
+        End Using
+        Dim rows = Db.Rows("SELECT cust_bunrui, searchcd FROM m_cust_bunrui WHERE company_cd = '825'")
+        Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal("常連", rows.Rows(0)("cust_bunrui"))
+        Assert.Equal("J", rows.Rows(0)("searchcd"))
+    End Sub
+
+    <Fact>
+    Public Sub ProductIsSavedWithItsClass()
+        Db.Exec("INSERT INTO m_hinsyu (hinsyu_cd, hinsyu_name, company_cd) VALUES ('B01', N'野菜', '826')")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = Open(Of kihon.Frm_syohin)("826")
+            Dim grid = Find(Of FpSpread)(form, "fp_list")
+            Dim row = grid.ActiveSheet.RowCount - 1
+            Type(grid, row, 0, "S001")
+            Type(grid, row, 1, "じゃがいも")
+            Type(grid, row, 3, "300")
+            Press(form, "cb_update")
+        End Using
+        Dim rows = Db.Rows("SELECT syohin_name, tanka FROM m_syohin WHERE company_cd = '826' AND syohin_cd = 'S001'")
+        Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal("じゃがいも", rows.Rows(0)("syohin_name"))
+        Assert.Equal(300, CInt(rows.Rows(0)("tanka")))
+    End Sub
+
+    <Fact>
+    Public Sub CustomersAreTakenOutOfTheSearch()
+        Db.Exec("INSERT INTO Customer (Customer_id, company_cd, Customer_name, Customer_kana, non_search_flg) VALUES (1, '827', N'山田', N'ﾔﾏﾀﾞ', '0'), (2, '827', N'佐藤', N'ｻﾄｳ', '0')")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = Open(Of kihon.Frm_cust_search_flg)("827")
+            Press(form, "cb_on")
+            Press(form, "cb_update")
+        End Using
+        Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM Customer WHERE company_cd = '827' AND non_search_flg = '1'")))
+    End Sub
+
+End Class
