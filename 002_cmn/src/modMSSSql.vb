@@ -48,7 +48,9 @@ Public Module modMSSSql
         Dim server As String = "", db As String = "", user As String = "", pass As String = ""
         If Not ReadSettings(inipath, flag, server, db, user, pass) Then Return False
         Try
-            conMSSSql = New OleDbConnection("Data Source=" & server & ";Provider=SQLOLEDB;Initial Catalog=" & db & ";User ID=" & user & ";Password=" & pass & ";")
+            ' The caller's connection object is kept when it has one (038 opens it inside a With block).
+            Dim cs As String = "Data Source=" & server & ";Provider=SQLOLEDB;Initial Catalog=" & db & ";User ID=" & user & ";Password=" & pass & ";"
+            If conMSSSql Is Nothing Then conMSSSql = New OleDbConnection(cs) Else conMSSSql.ConnectionString = cs
         Catch ex As Exception
             If flag Then MsgBox(ex.Message)
             Return False

@@ -1235,7 +1235,7 @@ Public Class Form1
             Return
         End If
 
-        If System.IO.Path.GetExtension(TextBox1.Text.Trim) = "2008" Then
+        If System.IO.Path.GetExtension(TextBox1.Text.Trim) = ".2008" Then
             MessageBox.Show("宅配管理プレミアムの2008形式のバックアップは指定できません。")
 
             Return

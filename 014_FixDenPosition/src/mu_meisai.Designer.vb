@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 <System.ComponentModel.ToolboxItem(True)> _
-Public Class mu_meisai
+Partial Public Class mu_meisai
     Inherits GrapeCity.Win.MultiRow.Template
 
     'Template overrides dispose to clean up the component list.

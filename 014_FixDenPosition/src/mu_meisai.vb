@@ -4,6 +4,6 @@ Imports GrapeCity.Win.MultiRow.InputMan
 ''' <summary>
 ''' Cells and layout come from InitializeComponent; ButtonCell1 removes its own row.
 ''' </summary>
-Public Class mu_meisai
+Partial Public Class mu_meisai
 
 End Class

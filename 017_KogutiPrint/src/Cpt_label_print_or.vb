@@ -35,7 +35,7 @@ Public Class Cpt_label_print_or
     ''' <value></value>
     ''' <returns></returns>
     ''' <remarks>linux対応なので直接アクセスを避けるのでGet/Setを使用する。</remarks>
-    Public ReadOnly Property GetValue()
+    Public ReadOnly Property GetValue() Implements cls.If_plugin.GetValue
         Get
             Return ClsGloval
         End Get

@@ -1,4 +1,4 @@
-Imports GrapeCity.Win.Containers
+﻿Imports GrapeCity.Win.Containers
 Imports System.Windows.Forms
 Imports GrapeCity.Win.Calendar
 Imports System.Data.SqlClient
@@ -53,10 +53,6 @@ Partial Public Class Frm_mailImport
     Friend WithEvents DropDownButton1 As GrapeCity.Win.Common.DropDownButton
     Friend WithEvents Button4 As Button
     Friend WithEvents Button3 As Button
-
-    Private port As Integer
-    Private userid As String
-    Private pass As String
 
     ''' <summary>
     ''' Declared As Object, so every member call on Mdi is late bound and resolved only at run time;

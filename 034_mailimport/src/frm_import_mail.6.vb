@@ -55,9 +55,9 @@ Partial Public Class Frm_import_mail
         objcell02.ItemData = DentypeList.ToArray
 
         fps_import_Sheet1.Cells(ht("dentype"), 2).CellType = objcell02
-        ' gs_inidenpyo should match one of the codes in DentypeList. Unlike the other lists, that
+        ' ClsGloval.gs_inidenpyo should match one of the codes in DentypeList. Unlike the other lists, that
         ' list has no blank first entry.
-        fps_import_Sheet1.Cells(ht("dentype"), 2).Value = gs_inidenpyo
+        fps_import_Sheet1.Cells(ht("dentype"), 2).Value = ClsGloval.gs_inidenpyo
 
         '送料
         Dim objcell11 As New ComboBoxCellType
@@ -124,7 +124,7 @@ Partial Public Class Frm_import_mail
 
 
         ' Single quotes are doubled so the company code stays inside the SQL string literal.
-        SQL = SQL & "( company_cd = '" & Replace(gs_company, "'", "''") & "' ) ORDER BY tekiyo_cd"
+        SQL = SQL & "( company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "' ) ORDER BY tekiyo_cd"
         ' The blank choice is added before the query, so a failed or empty query still leaves one
         ' selectable empty entry.
         TekiyoList.Add("")
@@ -155,7 +155,7 @@ Partial Public Class Frm_import_mail
 
         SQL = " SELECT m_noshi.noshi_cd, m_noshi.noshi_name  "
         SQL = SQL & " FROM m_noshi "
-        SQL = SQL & "  WHERE ( m_noshi.company_cd = '" & Replace(gs_company, "'", "''") & "' ) AND  "
+        SQL = SQL & "  WHERE ( m_noshi.company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "' ) AND  "
         SQL = SQL & " ( m_noshi.use_flg = '1' ) ORDER BY m_noshi.noshi_cd ASC   "
 
         NoshiList.Add("")
@@ -213,7 +213,7 @@ Partial Public Class Frm_import_mail
         DentypeNameList.Clear()
 
         SQL = "SELECT dentype, denname FROM dentype WHERE ( hyoji_flg = '1' ) AND " & vbCrLf
-        SQL += "( company_cd = '" & Replace(gs_company, "'", "''") & "' )  and ( dentype.denflg = '1' ) ORDER BY sort_no"
+        SQL += "( company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "' )  and ( dentype.denflg = '1' ) ORDER BY sort_no"
 
         '実行
         If modMSSSql.MySqlSelect(SQL, ds, True) = False Then
@@ -244,7 +244,7 @@ Partial Public Class Frm_import_mail
         SQL = " SELECT m_syohin.syohin_cd, " & _
               " m_syohin.syohin_name, " & _
               " m_syohin.serchcd , syo_flg, soryo_group, juryo, tanka "
-        SQL = SQL & " FROM m_syohin WHERE m_syohin.company_cd = '" & Replace(gs_company, "'", "''") & "'"
+        SQL = SQL & " FROM m_syohin WHERE m_syohin.company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "'"
 
         SQL = SQL & " ORDER BY serchcd , syohin_cd"
 
@@ -437,7 +437,7 @@ Partial Public Class Frm_import_mail
         Dim SQL As String
 
         SQL = "SELECT amazon_filepath, sellerId, marketplaceId, accessKeyId, secretAccessKey, amazon_autoflg "
-        SQL += "FROM m_company WHERE company_cd = '" & Replace(gs_company, "'", "''") & "'"
+        SQL += "FROM m_company WHERE company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "'"
 
         '実行
         If modMSSSql.MySqlSelect(SQL, ds, True) = False Then
@@ -526,7 +526,7 @@ Partial Public Class Frm_import_mail
         p_paraName(3) = "@accessKeyId" : p_paraVal(3) = txt_accessKeyId.Text
         p_paraName(4) = "@secretAccessKey" : p_paraVal(4) = txt_secretAccessKey.Text
         p_paraName(5) = "@amazon_autoflg" : p_paraVal(5) = amazon_autoflg
-        p_paraName(6) = "@company_cd" : p_paraVal(6) = gs_company
+        p_paraName(6) = "@company_cd" : p_paraVal(6) = ClsGloval.gs_company
 
         ' A failed update returns False and leaves the stored settings as they were.
         If modMSSSql.ParmExecute(SQL, p_paraName, p_paraVal, True) = False Then

@@ -7,4 +7,9 @@ Public Enum EnumMenuKbn
     Toriatukai
     CustMeibo
     SyohinMeibo
+    ch = Tyumonsyo
+    ss = Hagaki
+    yu = Toriatukai
+    cu = CustMeibo
+    ca = SyohinMeibo
 End Enum

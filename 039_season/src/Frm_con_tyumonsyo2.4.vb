@@ -78,7 +78,7 @@ Partial Public Class Frm_con_tyumonsyo2
                     where_t &= "( REPLACE( Customer.Customer_tel2, '-', '' ) like REPLACE( '%" & ClsGloval.gs_data.Replace("'", "''") & "%', '-', '' ) ) ) "
                 End If
 
-            Case EnumCustSearch.Address      '住所
+            Case EnumCustSearch.Add      '住所
                 'データ受取
                 ClsGloval.gs_data = txt_con.Text
                 If ClsGloval.gs_data <> "" AndAlso ClsGloval.gs_data <> Nothing Then
@@ -86,7 +86,7 @@ Partial Public Class Frm_con_tyumonsyo2
                     where_t = "and ( Customer.Customer_add1 + Customer.Customer_add2 + Customer.Customer_add3 like '%" & ClsGloval.gs_data.Replace("'", "''") & "%') "
                 End If
 
-            Case EnumCustSearch.CustBunrui
+            Case EnumCustSearch.Bunrui
                 'お客様分類の選択チェック
                 For Each so In ckxlb_cust_bunrui.CheckedItems
                     'チェックされた分類を取得
@@ -135,7 +135,7 @@ Partial Public Class Frm_con_tyumonsyo2
                     where_t &= msg & "' ) ) "
                 End If
 
-            Case EnumCustSearch.CustBunrui2
+            Case EnumCustSearch.Bunrui2
                 'お客様分類２の選択チェック
                 For Each so In ckxlb_cust_bunrui2.CheckedItems
                     'チェックされた分類を取得
@@ -551,12 +551,12 @@ Partial Public Class Frm_con_tyumonsyo2
 
 #End Region
 
-    Public Property is_dentype As String
-    Public Property syohin_cd As List(Of String)
-    Public Property hinsyu_cd As List(Of String)
+    'Public Property is_dentype As String
+    'Public Property syohin_cd As List(Of String)
+    'Public Property hinsyu_cd As List(Of String)
     ''' <summary>
     ''' Output of the OK step; it is left unchanged when validation exits early.
     ''' </summary>
-    Public Property is_addwhere_t As String
+    'Public Property is_addwhere_t As String
 
 End Class

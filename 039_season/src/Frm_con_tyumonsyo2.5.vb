@@ -72,7 +72,7 @@ Partial Public Class Frm_con_tyumonsyo2
         ' is loaded into disabled fields as well.
         Select Case is_dentype
             Case "997"  '見積依頼書
-                If gs_falmily = False Then
+                If ClsGloval.gs_falmily = False Then
                     txt_detbiko1.Enabled = True
                     txt_detbiko2.Enabled = True
                     txt_detbiko3.Enabled = False
@@ -90,7 +90,7 @@ Partial Public Class Frm_con_tyumonsyo2
                     lbl_mojisu.Text = "8"
                 End If
             Case "990"  '見積書
-                If gs_falmily = False Then
+                If ClsGloval.gs_falmily = False Then
                     txt_detbiko1.Enabled = True
                     txt_detbiko2.Enabled = True
                     txt_detbiko3.Enabled = True
@@ -108,7 +108,7 @@ Partial Public Class Frm_con_tyumonsyo2
                     lbl_mojisu.Text = "13"
                 End If
             Case "987"  '発注書簡易
-                If gs_falmily = False Then
+                If ClsGloval.gs_falmily = False Then
                     txt_detbiko1.Enabled = True
                     txt_detbiko2.Enabled = True
                     txt_detbiko3.Enabled = False
@@ -126,7 +126,7 @@ Partial Public Class Frm_con_tyumonsyo2
                     lbl_mojisu.Text = "13"
                 End If
             Case "985"  '出荷依頼書簡易
-                If gs_falmily = False Then
+                If ClsGloval.gs_falmily = False Then
                     txt_detbiko1.Enabled = True
                     txt_detbiko2.Enabled = True
                     txt_detbiko3.Enabled = True
@@ -208,10 +208,10 @@ Partial Public Class Frm_con_tyumonsyo2
         Next
 
         ' A fixed start date is used when no period start is set.
-        If gdt_season = Date.MinValue Then
+        If ClsGloval.gdt_season = Date.MinValue Then
             txt_dts.Text = "2005/04/01"
         Else
-            txt_dts.Text = gdt_season.ToString("yyyy/MM/dd")   '期首を入れる
+            txt_dts.Text = ClsGloval.gdt_season.ToString("yyyy/MM/dd")   '期首を入れる
         End If
         txt_dte.Text = Date.Today.ToString("yyyy/MM/dd") '今日付をいれる
 
@@ -311,11 +311,11 @@ Partial Public Class Frm_con_tyumonsyo2
         End If
 
         ' These run last, so preset dates override both the defaults and the restored dates.
-        If ukes <> Date.MinValue Then
-            txt_dts.Text = ukes.ToString("yyyy/MM/dd")
+        If ClsGloval.ukes <> Date.MinValue Then
+            txt_dts.Text = ClsGloval.ukes.ToString("yyyy/MM/dd")
         End If
-        If ukee <> Date.MinValue Then
-            txt_dte.Text = ukee.ToString("yyyy/MM/dd")
+        If ClsGloval.ukee <> Date.MinValue Then
+            txt_dte.Text = ClsGloval.ukee.ToString("yyyy/MM/dd")
         End If
 
         chk_syohin.Select()
@@ -324,7 +324,7 @@ Partial Public Class Frm_con_tyumonsyo2
     Private Sub InitialSetupTodoke()
         Dim ctrl As Object
         ' The dispatch-date option is shown only when ClsUnit.Hassou is set.
-        rb_hassou_dt.Visible = ClsUnit.Hassou
+        rb_hassou_dt.Visible = ClsGloval.ClsUnit.Hassou
         For Each ctrl In Panel4.Controls
             Select Case ctrl.GetType().Name
                 Case "CheckBox"
@@ -403,7 +403,7 @@ Partial Public Class Frm_con_tyumonsyo2
         Dim myReader As New DataSet
         Dim strSelect As String = "Select syohin_cd, syohin_name From m_syohin " & vbCrLf
         ' The company code is put into the SQL text with single quotes doubled.
-        strSelect += "Where company_cd = '" & Replace(gs_company, "'", "''") & "' Order By syohin_cd"
+        strSelect += "Where company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "' Order By syohin_cd"
         ' If the query fails, the lists stay empty and the restore below checks nothing.
         If MySqlSelect(strSelect, myReader, True) = False Then
             Exit Sub
@@ -433,7 +433,7 @@ Partial Public Class Frm_con_tyumonsyo2
     Private Sub GetSyoBunrui()
         Dim myReader As New DataSet
         Dim strSelect As String = "Select hinsyu_cd, hinsyu_name From m_hinsyu " & vbCrLf
-        strSelect += "Where company_cd = '" & Replace(gs_company, "'", "''") & "' Order By hinsyu_cd"
+        strSelect += "Where company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "' Order By hinsyu_cd"
         If MySqlSelect(strSelect, myReader, True) = False Then
             Exit Sub
         End If
@@ -458,7 +458,7 @@ Partial Public Class Frm_con_tyumonsyo2
         Dim myReader As New DataSet
         Dim strSelect As String = "Select cust_bunrui From m_cust_bunrui " & vbCrLf
         ' Groups are sorted by searchcd first, then by name.
-        strSelect += "Where company_cd = '" & Replace(gs_company, "'", "''") & "' Order By searchcd, cust_bunrui"
+        strSelect += "Where company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "' Order By searchcd, cust_bunrui"
         If MySqlSelect(strSelect, myReader, True) = False Then
             Exit Sub
         End If
@@ -479,7 +479,7 @@ Partial Public Class Frm_con_tyumonsyo2
     Private Sub GetPriority()
         Dim myReader As New DataSet
         Dim strSelect As String = "Select priority_cd, priority_name From m_priority " & vbCrLf
-        strSelect += "Where company_cd = '" & Replace(gs_company, "'", "''") & "' Order By priority_cd"
+        strSelect += "Where company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "' Order By priority_cd"
         If MySqlSelect(strSelect, myReader, True) = False Then
             Exit Sub
         End If

@@ -473,7 +473,7 @@ Partial Public Class Frm_con_tyumonsyo2
         ElseIf rb_tel.Checked Then
             SearchKbn = kihon.EnumCustSearch.Tel
         ElseIf rb_add.Checked Then
-            SearchKbn = kihon.EnumCustSearch.Address
+            SearchKbn = kihon.EnumCustSearch.Add
         ElseIf rb_bunrui.Checked Then
             SearchKbn = kihon.EnumCustSearch.Bunrui
         ElseIf rb_memo.Checked Then
@@ -504,7 +504,7 @@ Partial Public Class Frm_con_tyumonsyo2
                 ' phone numbers turn the IME off.
                 txt_con.ImeMode = Windows.Forms.ImeMode.KatakanaHalf
                 txt_con.Select()
-            Case kihon.EnumCustSearch.Name, kihon.EnumCustSearch.Address, kihon.EnumCustSearch.Memo
+            Case kihon.EnumCustSearch.Name, kihon.EnumCustSearch.Add, kihon.EnumCustSearch.Memo
                 txt_con.Visible = True
                 ckxlb_cust_bunrui.Visible = False
                 ckxlb_priority.Visible = False

@@ -21,19 +21,19 @@ Partial Public Class Frm_con_tyumonsyo2Free
         ClsGloval = val
     End Sub
 
-    Public Property bln_syohin As Boolean '商品ごとに改頁する
-    Public Property bln_suryo As Boolean '数量が0のものを対象外とする
-    Public Property SyoKbn As EnumSyoKbn
-    Public Property is_syohin1 As String
-    Public Property is_syohin2 As String
-    Public Property is_syohin3 As String
-    Public Property is_addwhere As String
-    Public Property is_addwhereVer2 As String
+    'Public Property bln_syohin As Boolean '商品ごとに改頁する
+    'Public Property bln_suryo As Boolean '数量が0のものを対象外とする
+    'Public Property SyoKbn As EnumSyoKbn
+    'Public Property is_syohin1 As String
+    'Public Property is_syohin2 As String
+    'Public Property is_syohin3 As String
+    'Public Property is_addwhere As String
+    'Public Property is_addwhereVer2 As String
 
-    Public Property syohin_cd As List(Of String)
-    Public Property hinsyu_cd As List(Of String)
-    Public Property dt_s As String
-    Public Property dt_e As String
+    'Public Property syohin_cd As List(Of String)
+    'Public Property hinsyu_cd As List(Of String)
+    'Public Property dt_s As String
+    'Public Property dt_e As String
 
     Private Sub Frm_con_tyumonsyo2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         InitialSetup()

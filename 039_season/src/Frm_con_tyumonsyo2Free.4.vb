@@ -6,22 +6,22 @@ Partial Public Class Frm_con_tyumonsyo2Free
     ''' <summary>
     ''' 伝票区分のセット
     ''' </summary>
-    Public Property is_dentype As String Implements cls.If_plugin.is_dentype
+    'Public Property is_dentype As String Implements cls.If_plugin.is_dentype
 
     ''' <summary>
     ''' 選択された商品cdのセット
     ''' </summary>
-    Public Property syohin_cd As List(Of String) Implements cls.If_plugin.syohin_cd
+    'Public Property syohin_cd As List(Of String) Implements cls.If_plugin.syohin_cd
 
     ''' <summary>
     ''' 選択された品種cdのセット
     ''' </summary>
-    Public Property hinsyu_cd As List(Of String) Implements cls.If_plugin.hinsyu_cd
+    'Public Property hinsyu_cd As List(Of String) Implements cls.If_plugin.hinsyu_cd
 
     ''' <summary>
     ''' 作成されたwhere句のセット
     ''' </summary>
-    Public Property is_addwhere_t As String Implements cls.If_plugin.is_addwhere
+    'Public Property is_addwhere_t As String Implements cls.If_plugin.is_addwhere
 #End Region
 
 #Region "OKボタン押下時処理"
@@ -97,7 +97,7 @@ Partial Public Class Frm_con_tyumonsyo2Free
         ClsGloval.rb_joken = SearchKbn
 
         Select Case SearchKbn
-            Case kihon.EnumCustSearch.フリガナ
+            Case kihon.EnumCustSearch.Kana
                 ClsGloval.gs_data = txt_con.Text
                 ' Empty text leaves ls_gp1 empty, so this item adds no filter.
                 If ClsGloval.gs_data <> "" AndAlso ClsGloval.gs_data <> Nothing Then
@@ -106,14 +106,14 @@ Partial Public Class Frm_con_tyumonsyo2Free
                     ls_gp1 = "and ( Customer.Customer_kana like '%" & ClsGloval.gs_data.Replace("'", "''") & "%') "
                 End If
 
-            Case kihon.EnumCustSearch.顧客名
+            Case kihon.EnumCustSearch.Name
                 ClsGloval.gs_data = txt_con.Text
                 If ClsGloval.gs_data <> "" AndAlso ClsGloval.gs_data <> Nothing Then
                     ls_gp1 = "and ( ( Customer.Customer_name like '%" & ClsGloval.gs_data.Replace("'", "''") & "%') OR " & _
                              "( Customer.Customer_name2 like '%" & ClsGloval.gs_data.Replace("'", "''") & "%') ) "
                 End If
 
-            Case kihon.EnumCustSearch.電話番号
+            Case kihon.EnumCustSearch.Tel
                 ClsGloval.gs_data = txt_con.Text
                 If ClsGloval.gs_data <> "" AndAlso ClsGloval.gs_data <> Nothing Then
                     ' Hyphens are stripped from both the column and the pattern, so "03-1234" and
@@ -124,7 +124,7 @@ Partial Public Class Frm_con_tyumonsyo2Free
                     ls_gp1 &= "( REPLACE( Customer.Customer_tel2, '-', '' ) like REPLACE( '%" & ClsGloval.gs_data.Replace("'", "''") & "%', '-', '' ) ) ) "
                 End If
 
-            Case kihon.EnumCustSearch.住所
+            Case kihon.EnumCustSearch.Add
                 ClsGloval.gs_data = txt_con.Text
                 If ClsGloval.gs_data <> "" AndAlso ClsGloval.gs_data <> Nothing Then
                     ' The three address parts are joined before matching, so a search text that
@@ -132,7 +132,7 @@ Partial Public Class Frm_con_tyumonsyo2Free
                     ls_gp1 = "and ( Customer.Customer_add1 + Customer.Customer_add2 + Customer.Customer_add3 like '%" & ClsGloval.gs_data.Replace("'", "''") & "%') "
                 End If
 
-            Case kihon.EnumCustSearch.顧客分類
+            Case kihon.EnumCustSearch.Bunrui
                 ' Unlike priority, the checked item text itself is used as the category value.
                 For Each li_sel In ckxlb_cust_bunrui.CheckedItems
                     ls_bunrui.Add(li_sel.ToString())
@@ -148,14 +148,14 @@ Partial Public Class Frm_con_tyumonsyo2Free
                     ls_gp1 &= ls_gpname & "' ) ) "
                 End If
 
-            Case kihon.EnumCustSearch.会報メモ
+            Case kihon.EnumCustSearch.Memo
                 ClsGloval.gs_data = txt_con.Text
                 If ClsGloval.gs_data <> "" AndAlso ClsGloval.gs_data <> Nothing Then
                     ls_gp1 = "and ( ( Customer.cust_memo like '%" & ClsGloval.gs_data.Replace("'", "''") & "%') OR " & _
                              "( Customer.cust_memo2 like '%" & ClsGloval.gs_data.Replace("'", "''") & "%' ) ) "
                 End If
 
-            Case kihon.EnumCustSearch.優先順
+            Case kihon.EnumCustSearch.Priority
                 ' The list box shows labels, but the codes come from ListPriority at the same
                 ' index.
                 For Each li_tmp In ckxlb_priority.CheckedIndices
@@ -169,7 +169,7 @@ Partial Public Class Frm_con_tyumonsyo2Free
                     ls_gp1 &= ls_gpname & "' ) ) "
                 End If
 
-            Case kihon.EnumCustSearch.顧客分類２
+            Case kihon.EnumCustSearch.Bunrui2
                 For Each li_sel In ckxlb_cust_bunrui2.CheckedItems
                     ls_cust_bunrui2.Add(li_sel.ToString())
                     ls_gpname &= li_sel.ToString() & "','"

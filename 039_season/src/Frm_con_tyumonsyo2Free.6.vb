@@ -139,7 +139,7 @@ Partial Public Class Frm_con_tyumonsyo2Free
         ElseIf rb_tel.Checked Then
             SearchKbn = kihon.EnumCustSearch.Tel
         ElseIf rb_add.Checked Then
-            SearchKbn = kihon.EnumCustSearch.Jyusyo
+            SearchKbn = kihon.EnumCustSearch.Add
         ElseIf rb_bunrui.Checked Then
             SearchKbn = kihon.EnumCustSearch.Bunrui
         ElseIf rb_memo.Checked Then
@@ -176,7 +176,7 @@ Partial Public Class Frm_con_tyumonsyo2Free
                 ' Phone search turns the IME off.
                 txt_con.ImeMode = Windows.Forms.ImeMode.Disable
                 txt_con.Select()
-            Case kihon.EnumCustSearch.Name, kihon.EnumCustSearch.Jyusyo, kihon.EnumCustSearch.Memo
+            Case kihon.EnumCustSearch.Name, kihon.EnumCustSearch.Add, kihon.EnumCustSearch.Memo
                 txt_con.Visible = True
                 ckxlb_cust_bunrui.Visible = False
                 ckxlb_priority.Visible = False

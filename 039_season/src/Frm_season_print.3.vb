@@ -63,7 +63,7 @@ Partial Public Class Frm_season_print
             dbcom.Connection = dataprocessor
             dataprocessor.Open()
             dbcom.CommandText = ls_sql
-            dbcom.Parameters.AddWithValue("@company_cd", gs_company)
+            dbcom.Parameters.AddWithValue("@company_cd", ClsGloval.gs_company)
 
             ' The active cell is moved to 0,0 before RowCount is set to 0, which clears the
             ' previous result.
@@ -301,7 +301,7 @@ Partial Public Class Frm_season_print
                 strPara1(2) = strTag3
 
                 strParaName1(3) = "@company_cd"
-                strPara1(3) = gs_company
+                strPara1(3) = ClsGloval.gs_company
 
                 strParaName1(4) = "@Customer_id"
                 strPara1(4) = strCustomer_id

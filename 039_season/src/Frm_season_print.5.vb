@@ -246,9 +246,9 @@ Partial Public Class Frm_season_print
 
             ' The detail form is keyed by the hidden customer id in column 22 of the clicked row.
             detailForm.il_custid = fps_list.Cells(Me.selectrow, 22).Value
-            detailForm.ParentFrm = kihon.EnumParentFrm.CustSearch
-            detailForm.CustKbn = kihon.EnumCustomerKbn.Customer
-            detailForm.RowStatus = kihon.EnumRowStatus.Updating
+            detailForm.ParentFrm = kihon.EnumParentFrm.Tyumonsyo
+            detailForm.CustKbn = kihon.EnumCustomerKbn.All
+            detailForm.RowStatus = kihon.EnumRowStatus.ModifyRow
             ' ChangedCustomer lets the detail form report edits back to this grid while it is
             ' open.
             AddHandler detailForm.ChangedCustomer, AddressOf ChangedCustomer
@@ -760,7 +760,7 @@ Partial Public Class Frm_season_print
             hanpu_mode = False
         End If
         Dim wFrmId As New kihon.Frm_siborikomi With {
-            .ParentFrm = kihon.EnumParentFrm.CustSearch
+            .ParentFrm = kihon.EnumParentFrm.Tyumonsyo
         }
 
         '2019/08 メニューによって顧客絞込みの有無を切替え

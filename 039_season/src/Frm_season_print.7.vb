@@ -544,7 +544,9 @@ Partial Public Class Frm_season_print
     End Function
     Private Function CreatePrintRireki(ByVal dentype As String, ByVal denname As String) As Boolean
 
-        Return True
+        Using season As New cls.Cls_Season
+            Return season.CreatePrintRireki(dentype, denname, ClsGloval.gs_company)
+        End Using
     End Function
     Private Sub cb_close_Click(sender As Object, e As EventArgs) Handles cb_close.Click
 
@@ -555,7 +557,7 @@ Partial Public Class Frm_season_print
         ue_list_print()
     End Sub
 
-    Public Property MenuKbn() As EnumMenuKbn Implements cls.If_plugin.MenuKbn
+    Public Property MenuKbn() As EnumMenuKbn
         Get
             Return MenuKbn_
         End Get
@@ -564,7 +566,7 @@ Partial Public Class Frm_season_print
         End Set
     End Property
 
-    Public Property w_title() As String Implements cls.If_plugin.w_title
+    Public Property w_title() As String
         Get
             Return w_title_
         End Get

@@ -369,7 +369,7 @@ Public Class Frm_todoke_print
                 End If
 
                 '宅配便使用なら、発送者情報を取得
-                If joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.TakuhaiUsing Then
+                If joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.TakuhaiPrint Then
                     Dim company As New cls.Cls_company
                     company.SearchKey(ClsGloval.gs_company)
                     haita.address1 = company.company_add1
@@ -382,7 +382,7 @@ Public Class Frm_todoke_print
                     haita.yagou = company.company_name
                     haita.zip = company.company_zip
                     company.Dispose()
-                ElseIf joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.NonTakuhai Then
+                ElseIf joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.NonPrint Then
                     haita.address1 = ""
                     haita.address2 = ""
                     haita.fax = ""
@@ -860,7 +860,7 @@ Public Class Frm_todoke_print
         'シボリコミ条件フォーム
         '*********************************************
         Dim frmS As New kihon.Frm_siborikomi
-        frmS.ParentFrm = kihon.EnumParentFrm.prt_lawson
+        frmS.ParentFrm = kihon.EnumParentFrm.Customer
 
         frmS.CustEnabled = True
 

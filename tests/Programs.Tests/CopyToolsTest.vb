@@ -1,6 +1,6 @@
 Imports Xunit
 
-''' <summary>KanrisyaCopy.exe and DentypeChange.exe, each through its own window and button.</summary>
+''' <summary>KanrisyaCopy.exe, DentypeChange.exe, ExecSql.exe and Repaire.exe, each through its own window and button.</summary>
 Public Class CopyToolsTest
 
     Private Shared Function Find(Of T As Control)(form As Form, name As String) As T
@@ -50,6 +50,65 @@ Public Class CopyToolsTest
         Assert.Contains("完了しました。", messages)
         Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM buy_detail WHERE company_cd = '711' AND dentype = 92")))
         Assert.Equal(91, CInt(Db.Scalar("SELECT dentype FROM buy_detail WHERE company_cd = '001' AND Denno = 2")))
+    End Sub
+
+    <Fact>
+    Public Sub KanrisyaCopyRefusesToCopyACompanyOntoItself()
+        Db.Exec("INSERT INTO m_company (company_cd, company_name) VALUES ('703', N'自分')")
+        Db.Exec("INSERT INTO m_tekiyo (company_cd, tekiyo_cd, tekiyo_name) VALUES ('703', '01', N'摘要')")
+        ProgramSettings.PointAtTestDatabase("KanrisyaCopy")
+        Dim messages = Dialogs.CollectMessages()
+
+        Using form As New KanrisyaCopy.Form1
+            form.Show()
+            Find(Of ComboBox)(form, "cmb_moto").SelectedItem = "自分"
+            Find(Of ComboBox)(form, "cmb_saki").SelectedItem = "自分"
+            For Each name In {"chk_nyukin", "chk_syo_bun", "chk_priority", "chk_cust_bun", "chk_tekiyo", "chk_ken_soryo", "chk_syohin", "chk_cust"}
+                Find(Of CheckBox)(form, name).Checked = (name = "chk_tekiyo")
+            Next
+            Find(Of Button)(form, "Button1").PerformClick()
+        End Using
+
+        Assert.DoesNotContain("完了しました。", messages)
+        Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM m_tekiyo WHERE company_cd = '703'")))
+    End Sub
+
+    <Fact>
+    Public Sub ExecSqlRunsTheScriptsInPathOrderAndStopsAtTheFirstFailure()
+        Dim folder = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "aaExecSql")
+        IO.Directory.CreateDirectory(IO.Path.Combine(folder, "a"))
+        Dim sjis = Text.Encoding.GetEncoding("shift_jis")
+        IO.File.WriteAllText(IO.Path.Combine(folder, "a", "z.sql"), "CREATE TABLE t_execsql (seq int, name nvarchar(10))", sjis)
+        IO.File.WriteAllText(IO.Path.Combine(folder, "b.sql"), "INSERT INTO t_execsql SELECT COUNT(*) + 1, N'二番目' FROM t_execsql", sjis)
+        IO.File.WriteAllText(IO.Path.Combine(folder, "c.sql"), "INSERT INTO no_such_table VALUES (1)", sjis)
+        IO.File.WriteAllText(IO.Path.Combine(folder, "d.sql"), "INSERT INTO t_execsql VALUES (9, N'実行されない')", sjis)
+        Dim messages = Dialogs.CollectMessages()
+        Try
+            Using form As New ExecSql.Form1
+                form.Show()
+                Find(Of Button)(form, "Button1").PerformClick()
+            End Using
+        Finally
+            IO.Directory.Delete(folder, True)
+        End Try
+
+        Assert.DoesNotContain("完了しました。", messages)
+        Dim rows = Db.Rows("SELECT seq, name FROM t_execsql")
+        Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal("二番目", rows.Rows(0)("name"))
+    End Sub
+
+    <Fact>
+    Public Sub RepaireChecksTheDatabaseAndLeavesItInUse()
+        Dim messages = Dialogs.CollectMessages()
+
+        Using form As New Repaire.DBRepaire
+            form.Show()
+            Find(Of Button)(form, "Button1").PerformClick()
+        End Using
+
+        Assert.Equal({"完了しました"}, messages.ToArray())
+        Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM m_company WHERE company_cd = '001'")))
     End Sub
 
 End Class

@@ -13,27 +13,36 @@ Public Module Dialogs
                      End Sub)
     End Sub
 
-    Private messages As List(Of String)
     Private messageTimer As Timer
 
     ''' <summary>Closes every message box the program shows from now on, keeping their texts in the list returned
-    ''' (a later call starts a new list).</summary>
+    ''' (a later call starts a new list, on a timer of the calling test's thread: xunit moves between threads).</summary>
     Public Function CollectMessages() As List(Of String)
-        messages = New List(Of String)
-        If messageTimer Is Nothing Then
-            messageTimer = New Timer With {.Interval = 100}
-            AddHandler messageTimer.Tick, Sub()
-                                              For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                                  If f.GetType().Name <> "MessageBoxForm" Then Continue For
-                                                  Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-                                                  messages.Add(CStr(field.GetValue(f)))
-                                                  f.Close()
-                                              Next
-                                          End Sub
-            messageTimer.Start()
-        End If
-        Return messages
+        Dim seen As New List(Of String)
+        If messageTimer IsNot Nothing Then messageTimer.Stop()
+        messageTimer = New Timer With {.Interval = 100}
+        AddHandler messageTimer.Tick, Sub()
+                                          For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                              If f.GetType().Name <> "MessageBoxForm" Then Continue For
+                                              Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                                              seen.Add(CStr(field.GetValue(f)))
+                                              f.Close()
+                                          Next
+                                      End Sub
+        messageTimer.Start()
+        Return seen
     End Function
+
+    ''' <summary>From now on closes every window of the named form class as soon as it is shown (as a user would close it).</summary>
+    Public Sub CloseWhenShown(formTypeName As String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType().Name = formTypeName AndAlso f.Visible Then f.Close()
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
 
     ''' <summary>Runs the action on the top form once a new modal window has opened (on the UI thread).</summary>
     Public Sub OnNextDialog(action As Action(Of Form))
