@@ -21,7 +21,7 @@ cd "$RUN"
 # One process per test assembly: Mono's WinForms does not survive a second AppDomain in one process.
 status=0 crashed=0
 for tests in *.Tests.dll; do
-  xvfb-run -a mono "$RUNNER" "$tests" -noshadow -parallel none -xml "${tests%.dll}.xml" 2>&1 | grep -v "X locale modifiers"
+  timeout 900 xvfb-run -a mono "$RUNNER" "$tests" -noshadow -parallel none -xml "${tests%.dll}.xml" 2>&1 | grep -v "X locale modifiers"
   [ "${PIPESTATUS[0]}" = 0 ] || status=1
   [ -f "${tests%.dll}.xml" ] || { echo "$tests: the runner ended without results"; crashed=$((crashed + 1)); }
 done

@@ -48,16 +48,20 @@ Public Class c_listdraw
     End Sub
 
     ' Draws text in a box given in millimetres (at its corner when it has no size). The text is laid out in
-    ' device pixels, which every Graphics places the same, whatever page unit the caller set.
+    ' device pixels, which every Graphics places the same, whatever page unit the caller set. A printer page
+    ' under Mono is a PostScript surface whose device pixel is a point, whatever DpiX says; it shows no
+    ' visible bounds, and text clipped to its box would vanish there.
     Private Sub PutText(ByVal text As Object, ByVal b As Brush, ByVal mm As RectangleF, ByVal size As Single, ByVal style As FontStyle, ByVal fmt As StringFormat, ByVal fit As Boolean)
         Dim s As String = If(text Is Nothing, "", text.ToString)
         Dim g As Graphics = list.Graphics
         Dim state As Drawing2D.GraphicsState = g.Save()
-        Dim px As Single = g.DpiX / 25.4F
-        Dim scale As Single = g.DpiY / 72.0F
         g.ResetTransform()
         g.PageUnit = GraphicsUnit.Pixel
         g.PageScale = 1
+        Dim postScript As Boolean = g.VisibleClipBounds.IsEmpty
+        Dim px As Single = If(postScript, 72.0F, g.DpiX) / 25.4F
+        Dim scale As Single = If(postScript, 72.0F, g.DpiY) / 72.0F
+        If postScript Then fmt.FormatFlags = fmt.FormatFlags Or StringFormatFlags.NoClip
         Dim r As New RectangleF(mm.X * px, mm.Y * px, mm.Width * px, mm.Height * px)
         size = Math.Max(size, 1)
         Dim f As New Font(fontName, size * scale, style, GraphicsUnit.Pixel)

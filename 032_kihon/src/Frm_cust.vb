@@ -71,6 +71,8 @@ Public Class Frm_cust
                         Call AddAfterTodoke()
                     Case EnumCustomerKbn.Kazoku
                         Call AddAfterKazoku()
+                    Case EnumCustomerKbn.Seikyu
+                        RaiseEvent Add_After_Customer(StrCustList)
                 End Select
             Case EnumParentFrm.Uketuke
                 RaiseEvent Add_After_Customer(StrCustList)

@@ -22,6 +22,10 @@ Public Module Mod_Enum
         NewRow = 0
         ModifyRow = 1
         NewRowAfter = 2
+        ' the names 045 writes
+        Registor = 0
+        Modify = 1
+        status_update = 1
     End Enum
 
     ''' <summary>呼び出し元の画面</summary>
@@ -31,6 +35,11 @@ Public Module Mod_Enum
         Tyumonsyo = 2
         Chumonsyo = 2
         PrintTaisyo = 3
+        Jutyu = 4
+        ' the names 045 writes
+        FromFrmComplete = 1
+        Frm_create_tyumon = 2
+        Konyaku = 2
     End Enum
 
     ''' <summary>お客様区分</summary>
@@ -40,6 +49,9 @@ Public Module Mod_Enum
         Todoke = 2
         Seikyu = 3
         Kazoku = 4
+        ' the names 045 writes
+        Tomdoke = 2
+        customer = 0
     End Enum
 
     ''' <summary>登録区分</summary>

@@ -80,6 +80,17 @@ Public Class Cpt_label_print
     End Sub
 
     Sub ue_query(ByVal startno As Integer, Optional ByVal bln_barcode As Boolean = False)
+        Dim ll_count As Integer = 0
+
+        If ds.Tables.Count > 0 Then
+            ll_count = ds.Tables(0).Rows.Count
+        End If
+
+        '印刷するラベルがなければプレビューしない
+        ag_status = ll_count > 0
+
+        '1ページ6枚(2列×3行)
+        il_totalpage = Math.Ceiling(ll_count / 6)
     End Sub
 
     Private Sub pd_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pd.PrintPage
@@ -192,7 +203,7 @@ Public Class Cpt_label_print
                 Dim bim As Image = bc.CreateMetafile()
                 ' DrawImage works in the millimetre page unit set above, so label coordinates are
                 ' multiplied by 10; the barcode is drawn 70 × 20 mm.
-                list.list.Graphics.DrawImage(bim, (ll_start_col_x + st_marginl + 0.5) * 10, (ll_start_col_y + 0.2 + syoumei_font + st_margint) * 10, 70, btop)
+                list.list.Graphics.DrawImage(bim, (ll_start_col_x + st_marginl + 0.5F) * 10, (ll_start_col_y + 0.2F + syoumei_font + st_margint) * 10, 70, btop)
 
                 ' A price of 1234 prints as "単価 \1,234".
                 list.stringRC_AUTO("単価 \" & Convert.ToInt64(cmn.BlankCheckValue(dr.Item("syohin_tanka"), cmn.TypeS.NUM)).ToString("#,##0"), ll_start_col_x + YOBI_LEFT, ll_start_col_y + 0.2 + syoumei_font + syoumei_top, 36, COL_WIDTH - 0.5, tanka_font)

@@ -8,7 +8,7 @@ Public Class Frm_Preview_Free
     End Property
     Public Sub SetValue(ByRef val As Object) Implements cls.If_plugin.SetValue
         ' CType throws if val is not a Cls_GlovalValiable.
-        Mod_variable.ClsGloval = CType(val, Register.Cls_GlovalValiable)
+        Mod_variable.ClsGloval = CType(val, cls.Cls_GlovalValiable)
     End Sub
 
 #End Region

@@ -407,7 +407,8 @@ Partial Class Frm_reg
         '
         Me.SerialPort1.BaudRate = 19200
         Me.SerialPort1.DtrEnable = True
-        Me.SerialPort1.ParityReplace = CType(0, Byte)
+        'Mono has no ParityReplace (only read data uses it; the display is written to)
+        'Me.SerialPort1.ParityReplace = CType(0, Byte)
         Me.SerialPort1.ReadBufferSize = 1024
         Me.SerialPort1.ReadTimeout = 0
         Me.SerialPort1.WriteBufferSize = 512
