@@ -16,6 +16,8 @@ if grep -q "sqlserver.csproj" premium.sln; then
   sqlserver_up "$PORT" "$RUN/data" && database_up "$RUN" "$PORT" "$RUN/data" || { echo "0 passed, 1 failed"; exit 1; }
 fi
 
+# Mono's file dialog remembers the last folder in ~/.mono/mwf_config; an earlier run's folder is gone.
+rm -f ~/.mono/mwf_config
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 cd "$RUN"
 # One process per test assembly: Mono's WinForms does not survive a second AppDomain in one process.

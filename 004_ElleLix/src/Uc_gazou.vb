@@ -51,7 +51,7 @@ Public Class Uc_gazou
     End Property
 
     '情報を取得する　シーケンスセットし使う
-    Public Function Retrieve() As Boolean
+    Public Function Retrieve() As Boolean Implements Plugin.IPlugin.Retrieve
 
         Try
             ' In VB an empty string also equals Nothing, so an empty seq returns False too.
@@ -112,7 +112,7 @@ Public Class Uc_gazou
         Retrieve()
     End Sub
 
-    Public Function OClose() As Boolean Implements Plugin.IPlugin.Closing
+    Public Function OClose() As Boolean Implements Plugin.IPlugin.OClose
         If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\temp" & seq) Then
             My.Computer.FileSystem.DeleteFile(My.Application.Info.DirectoryPath & "\temp" & seq)
         End If

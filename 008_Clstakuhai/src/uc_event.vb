@@ -80,7 +80,7 @@ Public Class uc_event
     '********************************************************
     '一覧情報再検索(共通検索)
     '********************************************************
-    Public Function Retrieve() As Boolean
+    Public Function Retrieve() As Boolean Implements Plugin.ISidePlugin.Retrieve
         Dim res() As String = New String(2) {}
         Dim cls_img As New ElleLix.Cls_image
         ' The time part is dropped, so the range runs from date to date. The order of res is

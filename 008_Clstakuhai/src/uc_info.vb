@@ -73,7 +73,7 @@ Public Class uc_info
         Return "ミライ産直webサービス"
     End Function
 
-    Public Function Retrieve() As Boolean
+    Public Function Retrieve() As Boolean Implements Plugin.ISidePlugin.Retrieve
 
         Dim as_sqlcol(2) As String
         Dim ao_postimg As New ElleLix.Cls_image

@@ -83,7 +83,7 @@ Public Class uc_nissi
     ''' Rebuilds the sheet from the database and always returns True. Checkbox changes not yet saved
     ''' are lost, because only the database mod_flg survives a reload.
     ''' </summary>
-    Public Function Retrieve() As Boolean
+    Public Function Retrieve() As Boolean Implements Plugin.ISidePlugin.Retrieve
 
         'データ検索作成処理
 

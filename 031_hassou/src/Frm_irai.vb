@@ -450,7 +450,7 @@ Public Class Frm_irai
     Private Sub ue_detail_add(ByVal status As EnumRowStatus)
 
         '更新、削除の場合はアクティブな行のチェック
-        If status = EnumRowStatus.Update Then
+        If status = EnumRowStatus.ModifyRow Then
             If fps_list.ActiveRowIndex < 0 Then
                 Exit Sub
             End If
@@ -462,7 +462,7 @@ Public Class Frm_irai
 
         returnForm.RowStatus = status
         '更新処理の時は、更新行のキーとなる値を設定
-        If status = EnumRowStatus.Update Then
+        If status = EnumRowStatus.ModifyRow Then
             ' selectrow is set before the dialog opens. ue_detail_add_after reads it to decide
             ' between updating this row and appending a new one.
             selectrow = Me.fps_list.ActiveRowIndex
@@ -470,7 +470,7 @@ Public Class Frm_irai
         Else
             selectrow = Nothing
         End If
-        returnForm.ParentFrm = EnumParentFrm.Frm_irainusi
+        returnForm.ParentFrm = EnumParentFrm.Uketuke
         returnForm.CustKbn = EnumCustomerKbn.Irai
 
         AddHandler returnForm.Add_After_Customer, AddressOf ue_detail_add_after
@@ -566,11 +566,11 @@ Public Class Frm_irai
         ue_detail_delete()
     End Sub
     Private Sub cb_add_Click(sender As Object, e As EventArgs) Handles cb_add.Click
-        ue_detail_add(EnumRowStatus.Insert)
+        ue_detail_add(EnumRowStatus.NewRow)
         fp_list.Select()
     End Sub
     Private Sub cb_edit_Click(sender As Object, e As EventArgs) Handles cb_edit.Click
-        ue_detail_add(EnumRowStatus.Update)
+        ue_detail_add(EnumRowStatus.ModifyRow)
     End Sub
 
     Private Sub cb_todoke_Click(sender As Object, e As EventArgs) Handles cb_todoke.Click
@@ -839,7 +839,7 @@ Public Class Frm_irai
 
 #Region "インターフェースの設定"
 
-    Public ReadOnly Property GetValue
+    Public ReadOnly Property GetValue As Object Implements cls.If_plugin.GetValue
         Get
             Return ClsGloval
         End Get

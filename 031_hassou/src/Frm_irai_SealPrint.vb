@@ -412,14 +412,14 @@ Public Class Frm_irai_SealPrint
     ''' Edit needs an active row; add does not.
     ''' </summary>
     Private Sub ue_detail_add(status As EnumRowStatus)
-        If status = EnumRowStatus.UPDATE Then
+        If status = EnumRowStatus.ModifyRow Then
             If fps_list.ActiveRowIndex < 0 Then Exit Sub
         End If
 
         Dim frm As New Frm_cust()
         frm.SetValue(ClsGloval)
         frm.RowStatus = status
-        If status = EnumRowStatus.UPDATE Then
+        If status = EnumRowStatus.ModifyRow Then
             ' The callback writes back into this row index, so the grid must not be reloaded or
             ' reordered while the dialog is open.
             selectrow = fps_list.ActiveRowIndex
@@ -427,8 +427,8 @@ Public Class Frm_irai_SealPrint
         Else
             selectrow = Nothing
         End If
-        frm.ParentFrm = EnumParentFrm.Others
-        frm.CustKbn = EnumCustomerKbn.irai_nushi
+        frm.ParentFrm = EnumParentFrm.Uketuke
+        frm.CustKbn = EnumCustomerKbn.Irai
         AddHandler frm.Add_After_Customer, New Frm_cust.Add_After_CustomerEventHandler(AddressOf ue_detail_add_after)
         frm.ShowDialog()
 
@@ -514,12 +514,12 @@ Public Class Frm_irai_SealPrint
     End Sub
 
     Private Sub cb_add_Click(sender As Object, e As EventArgs) Handles cb_add.Click
-        ue_detail_add(EnumRowStatus.NEWMODE)
+        ue_detail_add(EnumRowStatus.NewRow)
         Me.fp_list.Select()
     End Sub
 
     Private Sub cb_edit_Click(sender As Object, e As EventArgs) Handles cb_edit.Click
-        ue_detail_add(EnumRowStatus.UPDATE)
+        ue_detail_add(EnumRowStatus.ModifyRow)
     End Sub
 
     Private Sub cb_todoke_Click(sender As Object, e As EventArgs) Handles cb_todoke.Click

@@ -469,7 +469,7 @@ Public Class Frm_todoke
     ''' </summary>
     Private Sub ue_detail_add(ByVal status As kihon.EnumRowStatus)
         '行ステータス状態によるレコード選択チェック
-        If status = kihon.EnumRowStatus.UPDATE Then
+        If status = kihon.EnumRowStatus.ModifyRow Then
             If fps_list.ActiveRowIndex < 0 Then
                 Exit Sub
             End If
@@ -481,15 +481,15 @@ Public Class Frm_todoke
         frm.RowStatus = status
         frm.il_parentid = Me.IraiId
         '通常の場合は行選択して編集
-        If status = kihon.EnumRowStatus.UPDATE Then
+        If status = kihon.EnumRowStatus.ModifyRow Then
             ' Remembered so ue_detail_add_after knows which row to refresh.
             selectrow = fps_list.ActiveRowIndex
             frm.il_custid = fps_list.Cells(Me.selectrow, 11).Value
         Else
             selectrow = Nothing
         End If
-        frm.ParentFrm = kihon.EnumParentFrm.Syokika
-        frm.CustKbn = kihon.EnumCustomerKbn.TODOKESAKI
+        frm.ParentFrm = kihon.EnumParentFrm.Uketuke
+        frm.CustKbn = kihon.EnumCustomerKbn.Todoke
         AddHandler frm.Add_After_Customer, AddressOf ue_detail_add_after
         frm.ShowDialog()
     End Sub
@@ -1084,7 +1084,7 @@ Public Class Frm_todoke
                 Else
                     '小口印刷の設定によって、小口印刷枚数を設定
                     Select Case j.KogutiPrint
-                        Case cls.Cls_PrintJoken.Koguti.前回設定                                           '「前回」が選択されている時
+                        Case cls.Cls_PrintJoken.Koguti.OkuriKogutiBoth                                           '「前回」が選択されている時
                             ' In the previous-setting mode, type "108" with exactly one main label
                             ' defaults to 2 small-parcel labels, and every other case defaults to
                             ' the main count. A non-zero V3KogutiMaisu replaces either default:
@@ -1289,7 +1289,7 @@ Public Class Frm_todoke
         '伝票（配送伝票にのみ適用）
 
         '宅配時依頼主印字の場合は、自社名を印刷
-        If joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.自社 Then
+        If joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.TakuhaiPrint Then
             ' If this file exists beside the executable, the company's own details replace the
             ' sender on every label. Without it, they replace the sender only when the recipient
             ' is the sender.
@@ -1323,7 +1323,7 @@ Public Class Frm_todoke
 
                 End If
             End If
-        ElseIf joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.未印字 Then
+        ElseIf joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.NonPrint Then
             ' The same file switch controls blanking: with the file every label's sender is blank,
             ' and without it only labels addressed to the sender.
             If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\" & "iraipritnone" & ".dll") Then
@@ -1514,14 +1514,14 @@ Public Class Frm_todoke
         ' into the quantity field. "前回設定" prints the main labels and then, when a small-parcel
         ' type is set, that type as well.
         Select Case joken.KogutiPrint
-            Case cls.Cls_PrintJoken.Koguti.なし                                             '「なし」が選択されている時
+            Case cls.Cls_PrintJoken.Koguti.OkuriOnly                                             '「なし」が選択されている時
                 Dim msgstring As String = ""
                 msgstring = f_get_print_exe(buydetail.dentype, str1, str2, str3, Convert.ToDecimal(buydetail.print_su), joken.HasouPrint, joken.PreviewFlg, ClsGloval.gs_company, joken, con, tx)
                 If msgstring <> "ok" Then
                     MessageBox.Show("印刷発行の呼び出しに失敗しました。" & vbCrLf & msgstring)
                     Return False
                 End If
-            Case cls.Cls_PrintJoken.Koguti.都度                                             '「都度」が選択されている時
+            Case cls.Cls_PrintJoken.Koguti.KogutiOnly                                             '「都度」が選択されている時
                 str3.suryo = Convert.ToInt64(buydetail.print_su).ToString
 
                 Dim msgstring As String = ""
@@ -1530,7 +1530,7 @@ Public Class Frm_todoke
                     MessageBox.Show("印刷発行の呼び出しに失敗しました。" & vbCrLf & msgstring)
                     Return False
                 End If
-            Case cls.Cls_PrintJoken.Koguti.前回設定                                         '「前回」が選択されている時
+            Case cls.Cls_PrintJoken.Koguti.OkuriKogutiBoth                                         '「前回」が選択されている時
                 Dim msgstring As String = ""
                 msgstring = f_get_print_exe(buydetail.dentype, str1, str2, str3, Convert.ToDecimal(buydetail.print_su), joken.HasouPrint, joken.PreviewFlg, ClsGloval.gs_company, joken, con, tx)
                 If msgstring <> "ok" Then
@@ -1568,11 +1568,11 @@ Public Class Frm_todoke
     End Sub
 
     Private Sub cb_add_Click(sender As Object, e As EventArgs) Handles cb_add.Click
-        ue_detail_add(kihon.EnumRowStatus.INSERT)
+        ue_detail_add(kihon.EnumRowStatus.NewRow)
     End Sub
 
     Private Sub cb_edit_Click(sender As Object, e As EventArgs) Handles cb_edit.Click
-        ue_detail_add(kihon.EnumRowStatus.UPDATE)
+        ue_detail_add(kihon.EnumRowStatus.ModifyRow)
     End Sub
 
     Private Sub cb_print_Click(sender As Object, e As EventArgs) Handles cb_print.Click
@@ -2130,7 +2130,7 @@ Public Class Frm_todoke
     End Sub
 
     '依頼者
-    Public Property IraiId As Long Implements cls.If_plugin.GetControlId
+    Public Property IraiId As Long
         Get
             Return IraiId_
         End Get
@@ -2140,7 +2140,7 @@ Public Class Frm_todoke
     End Property
 
     '依頼主名
-    Public Property IraiName As String Implements cls.If_plugin.GetControlName
+    Public Property IraiName As String
         Get
             Return IraiName_
         End Get

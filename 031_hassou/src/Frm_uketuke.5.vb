@@ -313,12 +313,12 @@ Partial Public Class frm_uketuke
                 ' With no customer_id, the customer form opens in new mode. Otherwise it opens in
                 ' update mode for that id.
                 If Uc_header1.GetValue(0, "customer_id") Is Nothing Then
-                    f.RowStatus = kihon.EnumRowStatus.NewMode
+                    f.RowStatus = kihon.EnumRowStatus.NewRow
                 Else
-                    f.RowStatus = kihon.EnumRowStatus.UpdateMode
+                    f.RowStatus = kihon.EnumRowStatus.ModifyRow
                     f.il_custid = Convert.ToInt64(Uc_header1.GetValue(0, "customer_id"))
                 End If
-                f.ParentFrm = kihon.EnumParentFrm.frm_uketuke
+                f.ParentFrm = kihon.EnumParentFrm.Uketuke
                 f.CustKbn = kihon.EnumCustomerKbn.Irai
                 ' The handler is attached to a fresh form on every click, so AddIraicustomer is
                 ' called once per dialog.

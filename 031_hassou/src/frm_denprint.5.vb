@@ -344,7 +344,7 @@ Partial Public Class frm_denprint
             ilCompanycd = Convert.ToInt64(fps_list.Cells(e.Row, 19).Value)
 
             Dim frm As New frm_uketuke(ClsGloval)
-            frm.ue_query(ismanagenno, isHidukeD, gs_company, ilCompanycd)
+            frm.ue_query(ismanagenno, isHidukeD, ClsGloval.gs_company, ilCompanycd)
             ' ShowDialog blocks until the order form closes. The list is then queried again, so
             ' any edits made in that form appear.
             frm.ShowDialog()
@@ -730,11 +730,11 @@ Partial Public Class frm_denprint
         strsql = strsql + "( Buy_detail.company_cd = Buy.company_cd ) and " & vbCrLf
         ' Single quotes are doubled because the company code and is_querykbn are placed inside SQL
         ' string literals.
-        strsql = strsql + "( Buy.company_cd = '" & Replace(cls.Mod_variable.ClsGloval.gs_company, "'", "''") & "' ) and " & vbCrLf
+        strsql = strsql + "( Buy.company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "' ) and " & vbCrLf
         strsql = strsql + "  buy_detail.print_flg = '" & Replace(is_querykbn, "'", "''") & "' "
 
         ' Detail rows with dentype 999 are always left out of the export.
-        strsql = strsql + " and buy.company_cd = '" & Replace(cls.Mod_variable.ClsGloval.gs_company, "'", "''") & "' and Buy_detail.dentype <> 999 "
+        strsql = strsql + " and buy.company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "' and Buy_detail.dentype <> 999 "
 
         CreateExportSQL = strsql
 

@@ -27,13 +27,13 @@ Partial Public Class frm_denprint
     Private Sub InitialSetup()
         ' Without the plan feature the last condition entry is dropped. This must run before
         ' SelectedIndex is set so that index 0 still points at an entry that exists.
-        If Not ClsUnit.Keikaku Then
+        If Not ClsGloval.ClsUnit.Keikaku Then
             '計画を除く
             cmb_joken.Items.RemoveAt(cmb_joken.Items.Count - 1)
         End If
         cmb_joken.SelectedIndex = 0
         '履歴年月セット
-        If gdt_season = Nothing Then
+        If ClsGloval.gdt_season = Nothing Then
             ' With no season date, the year and both months come from today, so start and end
             ' month are equal.
             mtb_y.Text = Date.Today.Year.ToString
@@ -42,13 +42,13 @@ Partial Public Class frm_denprint
         Else
             ' Start month comes from the season date and end month from today. Both are padded to
             ' two digits, so March gives "03".
-            mtb_y.Text = gdt_season.Year.ToString
-            mtb_ms.Text = gdt_season.Month.ToString("00")
+            mtb_y.Text = ClsGloval.gdt_season.Year.ToString
+            mtb_ms.Text = ClsGloval.gdt_season.Month.ToString("00")
             mtb_me.Text = Date.Today.Month.ToString("00")
-            dtp_s.Text = gdt_season.Date.ToString("yyyy/MM/dd")
+            dtp_s.Text = ClsGloval.gdt_season.Date.ToString("yyyy/MM/dd")
             dtp_e.Text = Date.Today.Date.ToString("yyyy/MM/dd")
         End If
-        dtp_hidukes.Text = gdt_season.Date.ToString("yyyy/MM/dd")
+        dtp_hidukes.Text = ClsGloval.gdt_season.Date.ToString("yyyy/MM/dd")
         dtp_hidukee.Text = Date.Today.Date.ToString("yyyy/MM/dd")
         '摘要コード取得
         GetTekiyo()
@@ -182,7 +182,7 @@ Partial Public Class frm_denprint
         'SQL文の作成
         '========================================================================
         SqlBuf = "SELECT tekiyo_cd, tekiyo_name FROM m_tekiyo WHERE ( use_flg = '1' ) AND " & vbNewLine
-        SqlBuf &= "( company_cd = '" & Replace(gs_company, "'", "''") & "' ) ORDER BY tekiyo_cd"
+        SqlBuf &= "( company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "' ) ORDER BY tekiyo_cd"
         '========================================================================
         'SQL文の実行
         '========================================================================
@@ -232,7 +232,7 @@ Partial Public Class frm_denprint
         '========================================================================
         SqlBuf = "SELECT dentype, denname FROM dentype WHERE ( hyoji_flg = '1' ) AND " & vbNewLine
         ' Only slip types with both hyoji_flg and denflg set to '1' are listed, in sort_no order.
-        SqlBuf &= "( company_cd = '" & Replace(gs_company, "'", "''") & "' ) and ( dentype.denflg = '1' ) ORDER BY sort_no"
+        SqlBuf &= "( company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "' ) and ( dentype.denflg = '1' ) ORDER BY sort_no"
         '========================================================================
         'SQL文の実行
         '========================================================================
@@ -281,7 +281,7 @@ Partial Public Class frm_denprint
                  " m_syohin.syohin_name, " & _
                  " m_syohin.serchcd  "
         SqlBuf &= " FROM m_syohin" & _
-                 " WHERE m_syohin.company_cd = '" & Replace(gs_company, "'", "''") & "'"
+                 " WHERE m_syohin.company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "'"
 
         ' Sorting by serchcd matches the search-code prefix shown in each combo entry.
         SqlBuf &= " ORDER BY serchcd , syohin_cd"
@@ -333,7 +333,7 @@ Partial Public Class frm_denprint
         SqlBuf = " SELECT m_hinsyu.hinsyu_cd, " & _
             " m_hinsyu.hinsyu_name  "
         SqlBuf &= " FROM m_hinsyu " & _
-            " WHERE m_hinsyu.company_cd = '" & Replace(gs_company, "'", "''") & "'   "
+            " WHERE m_hinsyu.company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "'   "
         SqlBuf &= "ORDER BY m_hinsyu.hinsyu_cd ASC"
 
 

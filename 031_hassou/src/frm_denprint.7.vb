@@ -345,7 +345,7 @@ Partial Public Class frm_denprint
         End If
 
 
-        If buy.Customer_id = buydetail.Customer_id And j.TakuhaiPrinting = Cls_PrintJoken.TakuhaiPrint.Only Then
+        If buy.Customer_id = buydetail.Customer_id And j.TakuhaiPrinting = Cls_PrintJoken.TakuhaiPrint.TakuhaiPrint Then
 
             w1(6) = c2.Replace(" ", "　")
             w1(7) = ""
@@ -360,7 +360,7 @@ Partial Public Class frm_denprint
                 w1(11) = w1(11).Substring(0, 13)
             End If
 
-        ElseIf buy.Customer_id = buydetail.Customer_id And j.TakuhaiPrinting = Cls_PrintJoken.TakuhaiPrint.Except Then
+        ElseIf buy.Customer_id = buydetail.Customer_id And j.TakuhaiPrinting = Cls_PrintJoken.TakuhaiPrint.NonPrint Then
 
             w1(6) = ""
             w1(7) = ""

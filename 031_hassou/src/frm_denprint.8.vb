@@ -125,7 +125,7 @@ Partial Public Class frm_denprint
                                     ' Blanks every client field, including the joined address (73)
                                     ' and the second email field (79), so none of the client's
                                     ' details reach the label.
-                                    Case cls.Cls_PrintJoken.TakuhaiPrint.依頼主印字しない
+                                    Case cls.Cls_PrintJoken.TakuhaiPrint.NonPrint
 
                                         ls_val(6) = ""
                                         ls_val(7) = ""
@@ -146,7 +146,7 @@ Partial Public Class frm_denprint
                                     ' (9) and mobile (16) have no sender column, so they are
                                     ' blanked. Fields 73 and 79 are refilled from the same sender
                                     ' columns as 11, 12 and 17 to keep them consistent.
-                                    Case cls.Cls_PrintJoken.TakuhaiPrint.発送元で印字した場合
+                                    Case cls.Cls_PrintJoken.TakuhaiPrint.TakuhaiPrint
                                         '顧客（依頼主）
                                         '発送元
                                         If j.CustNoPrint = True Then

@@ -144,7 +144,7 @@ Partial Public Class frm_denprint
                 jtyakujitu(13) = "" '御客様敬称-半角
         End Select
         '配達先情報に会社名を表示するかどうか
-        If j.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.new_value Then
+        If j.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.TakuhaiPrint Then
             jtyakujitu(14) = buy.Customer_id.PadLeft(7, "0"c) '配達先コード-半角
             jtyakujitu(15) = StrConv(buy.Customer_tel, VbStrConv.Narrow) '配達先電話番号-半角
             If jtyakujitu(15).Length > 13 Then
@@ -165,7 +165,7 @@ Partial Public Class frm_denprint
                 jtyakujitu(20) = jtyakujitu(20).Substring(0, 30)
             End If
         Else
-            If j.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.input_value Then
+            If j.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.TakuhaiPrint Then
                 If buy.Customer_id = buydetail.Customer_id Then
                     ' The sender code becomes the raw company code, not a 7-digit padded id. The
                     ' sender name is daihyo_name and the address is company add1 and add2 only.
@@ -493,7 +493,7 @@ Partial Public Class frm_denprint
         ' Only input_value with the orderer equal to the line's customer puts the company into
         ' 12–17. blank_value in that case empties them. Every other case, new_value included, uses
         ' the orderer.
-        If buy.Customer_id = buydetail.Customer_id And j.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.input_value Then
+        If buy.Customer_id = buydetail.Customer_id And j.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.TakuhaiPrint Then
 
             jtyakujitu(12) = StrConv(customertel, VbStrConv.Narrow) '電話番号-半角
             If jtyakujitu(12).Length > 14 Then
@@ -536,7 +536,7 @@ Partial Public Class frm_denprint
                 jtyakujitu(17) = ""
             End If
 
-        ElseIf buy.Customer_id = buydetail.Customer_id And j.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.blank_value Then
+        ElseIf buy.Customer_id = buydetail.Customer_id And j.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.NonPrint Then
             ' Every sender field from 12 to 17 ends up empty; the length tests do not change that.
             jtyakujitu(12) = ""
             jtyakujitu(12) = ""

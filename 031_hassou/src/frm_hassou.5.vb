@@ -122,7 +122,7 @@ Partial Public Class frm_hassou
 
         Dim dbsyohin As New Cls_syohin         '商品データアクセスクラス
 
-        If dbsyohin.SearchKeySyohin(syocd, gs_company) = False Then   '商品コードの存在チェック
+        If dbsyohin.SearchKeySyohin(syocd, ClsGloval.gs_company) = False Then   '商品コードの存在チェック
             MessageBox.Show("入力された商品は登録されていません。")
 
             ' kbn is an Integer, so these string cases match through conversion. An unknown code
@@ -255,21 +255,21 @@ Partial Public Class frm_hassou
 
         ' When no season is chosen, the year and both months come from today, and dtp_s and dtp_e
         ' are not set.
-        If gdt_season = Date.MinValue Then  '選択されていない場合
+        If ClsGloval.gdt_season = Date.MinValue Then  '選択されていない場合
             mtb_y.Text = Today.Year.ToString      '当年(年)をセット
             mtb_ms.Text = Today.Month.ToString("00") '当月(月)をセット
             mtb_me.Text = mtb_ms.Text                '当月(月)をセット
         Else                                    '選択された場合
-            mtb_y.Text = gdt_season.Year.ToString         '選択年をセット
-            mtb_ms.Text = gdt_season.Month.ToString("00")  '選択月をセット
+            mtb_y.Text = ClsGloval.gdt_season.Year.ToString         '選択年をセット
+            mtb_ms.Text = ClsGloval.gdt_season.Month.ToString("00")  '選択月をセット
             mtb_me.Text = Today.Month.ToString("00")      '当月(月)をセット
 
-            dtp_s.Text = gdt_season.Date.ToString("yyyy/MM/dd") '選択日
+            dtp_s.Text = ClsGloval.gdt_season.Date.ToString("yyyy/MM/dd") '選択日
             dtp_e.Text = Today.Date.ToString("yyyy/MM/dd") ' 当日
 
         End If
 
-        dtp_hidukes.Text = gdt_season.Date.ToString("yyyy/MM/dd") '選択日
+        dtp_hidukes.Text = ClsGloval.gdt_season.Date.ToString("yyyy/MM/dd") '選択日
         dtp_hidukee.Text = Today.Date.ToString("yyyy/MM/dd") ' 当日
 
         dtp_hassou.Text = Today.Date.ToString("yyyy/MM/dd") '発送日
@@ -359,7 +359,7 @@ Partial Public Class frm_hassou
         cbo_tekiyo.Items.Clear()
 
         sq = "SELECT tekiyo_cd, tekiyo_name FROM m_tekiyo WHERE ( use_flg = '1' ) AND " & vbCrLf
-        sq = sq & "( company_cd = '" & Replace(gs_company, "'", "''") & "' ) ORDER BY tekiyo_cd"
+        sq = sq & "( company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "' ) ORDER BY tekiyo_cd"
 
         If MySqlSelect(sq, ds, True) = False Then Exit Sub
 
@@ -391,7 +391,7 @@ Partial Public Class frm_hassou
 
         sq = "SELECT dentype, denname FROM dentype WHERE ( hyoji_flg = '1' ) AND " & vbCrLf
         ' Single quotes in the company code are doubled to keep the SQL literal intact.
-        sq = sq & "( company_cd = '" & Replace(gs_company, "'", "''") & "' )  and ( dentype.denflg = '1' ) ORDER BY sort_no"
+        sq = sq & "( company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "' )  and ( dentype.denflg = '1' ) ORDER BY sort_no"
 
         If MySqlSelect(sq, ds, True) = False Then Exit Sub
 
@@ -419,7 +419,7 @@ Partial Public Class frm_hassou
         cmb_syohin.Items.Clear()
 
         sq = " SELECT m_syohin.syohin_cd,  m_syohin.syohin_name,  m_syohin.serchcd  "
-        sq = sq & " FROM m_syohin WHERE m_syohin.company_cd = '" & Replace(gs_company, "'", "''") & "'"
+        sq = sq & " FROM m_syohin WHERE m_syohin.company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "'"
         sq = sq & " ORDER BY serchcd , syohin_cd"
 
         If MySqlSelect(sq, ds, True) = False Then Exit Sub
@@ -454,7 +454,7 @@ Partial Public Class frm_hassou
         sq = " SELECT m_hinsyu.hinsyu_cd,  m_hinsyu.hinsyu_name  "
 
         sq = sq & " FROM m_hinsyu " _
-             & " WHERE m_hinsyu.company_cd = '" & Replace(gs_company, "'", "''") & "'  " _
+             & " WHERE m_hinsyu.company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "'  " _
              & " ORDER BY m_hinsyu.hinsyu_cd ASC"
 
         If MySqlSelect(sq, ds, True) = False Then Exit Sub

@@ -119,7 +119,7 @@ Partial Public Class frm_koguti_print
                 str_p2.zip = str_buydata.Customer_zip
 
                 Dim cls_com As cls.Cls_company
-                If joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.する Then
+                If joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.TakuhaiPrint Then
                     ' When the buyer is also the recipient, the sender block follows the setting.
                     ' With する it is replaced by the company: the representative goes in name1 and
                     ' the company name in yagou. With しない the sender block is blanked. For any
@@ -138,7 +138,7 @@ Partial Public Class frm_koguti_print
                         str_p2.zip = cls_com.company_zip
                         cls_com.Dispose()
                     End If
-                ElseIf joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.しない Then
+                ElseIf joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.NonPrint Then
                     If str_buydata.Customer_id = str_detail.Customer_id Then
                         str_p2.address1 = ""
                         str_p2.address2 = ""
@@ -294,7 +294,7 @@ Partial Public Class frm_koguti_print
                 ' If any slip fails, the run stops at once. Rows earlier in the grid have already
                 ' been sent to print by then.
                 Select Case joken.KogutiPrint
-                    Case cls.Cls_PrintJoken.Koguti.通常
+                    Case cls.Cls_PrintJoken.Koguti.OkuriOnly
                         Dim rt1 As String = ""
                         rt1 = print.mod_den.f_get_print_exe(str_detail.dentype, str_p1, str_p2, str_syohin, Convert.ToDecimal(str_detail.print_su), joken.HasouPrint, joken.PreviewFlg, ClsGloval.gs_company, joken, Nothing, Nothing)
                         If rt1 <> "ok" Then
@@ -318,7 +318,7 @@ Partial Public Class frm_koguti_print
                     ' The normal slip is issued first, while suryo still holds the product
                     ' quantity. The small-package slip then overwrites suryo with the combined
                     ' count.
-                    Case cls.Cls_PrintJoken.Koguti.両方
+                    Case cls.Cls_PrintJoken.Koguti.OkuriKogutiBoth
                         Dim rt3 As String = ""
                         rt3 = print.mod_den.f_get_print_exe(str_detail.dentype, str_p1, str_p2, str_syohin, Convert.ToDecimal(str_detail.print_su), joken.HasouPrint, joken.PreviewFlg, ClsGloval.gs_company, joken, Nothing, Nothing)
                         If rt3 <> "ok" Then
@@ -523,7 +523,7 @@ Partial Public Class frm_koguti_print
         End If
 
         '差出人
-        If buy.Customer_id = buydetail.Customer_id And j.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.する Then
+        If buy.Customer_id = buydetail.Customer_id And j.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.TakuhaiPrint Then
             '追加　2019.01.09
             rtn(7) = kyoninName.Replace(" ", "　")
             rtn(8) = ""
@@ -537,7 +537,7 @@ Partial Public Class frm_koguti_print
             If rtn(12).Length > 13 Then
                 rtn(12) = rtn(12).Substring(0, 13)
             End If
-        ElseIf buy.Customer_id = buydetail.Customer_id And j.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.しない Then
+        ElseIf buy.Customer_id = buydetail.Customer_id And j.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.NonPrint Then
             rtn(7) = ""
             rtn(8) = ""
             rtn(9) = ""

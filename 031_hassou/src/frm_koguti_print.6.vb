@@ -389,7 +389,7 @@ Partial Public Class frm_koguti_print
         ' Sender block: when the order and delivery customer match, Juyo printing uses the
         ' company's own data and Sokusin printing leaves every sender field blank. Otherwise the
         ' ordering customer's data is used.
-        If buy.Customer_id = buydetail.Customer_id And j.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.Juyo Then
+        If buy.Customer_id = buydetail.Customer_id And j.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.TakuhaiPrint Then
             '依頼主電話番号
             sbuf(13) = StrConv(company_tel, VbStrConv.Narrow)
             If sbuf(13).Length > 14 Then
@@ -408,7 +408,7 @@ Partial Public Class frm_koguti_print
             sbuf(17) = company_name.Substring(0, 16)
             '依頼主名2
             sbuf(18) = company_name.Substring(17, 16)
-        ElseIf buy.Customer_id = buydetail.Customer_id And j.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.Sokusin Then
+        ElseIf buy.Customer_id = buydetail.Customer_id And j.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.NonPrint Then
             '依頼主電話番号
             sbuf(13) = ""
             '依頼主電話番号

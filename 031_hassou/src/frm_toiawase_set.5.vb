@@ -161,7 +161,7 @@ Partial Public Class frm_toiawase_set
 #Region "インポート"
 
 
-    Public ReadOnly Property GetValue() As Object
+    Public ReadOnly Property GetValue() As Object Implements cls.If_plugin.GetValue
         Get
             Return ClsGloval
         End Get

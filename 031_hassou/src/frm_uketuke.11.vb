@@ -18,7 +18,7 @@ Partial Public Class frm_uketuke
     ''' </summary>
     ''' <param name="detail"></param>
     ''' <remarks></remarks>
-    Public Sub ue_TenkiAndCopy(ByVal detail As str_buydetail) Implements cls.If_plugin.ue_TenkiAndCopy
+    Public Sub ue_TenkiAndCopy(ByVal detail As str_buydetail)
         ' Every step writes to the row under the current cell, and the grid row index is also the
         ' index into buydetail_ and the utiwakedata lists. The current cell must not move before
         ' ue_calcsoryo runs. Names of 18 or more Shift_JIS bytes get a 7pt font when gs_allSyoVisi

@@ -246,7 +246,7 @@ Partial Public Class frm_uketuke
 
                             ' Unit prices and the fee are refreshed only when SearchKeyCustomer
                             ' returns True.
-                            If cls_cust.SearchKeyCustomer(CLng(Uc_detail1.GetValue(e.RowIndex, "customer_id")), gs_company) = True Then
+                            If cls_cust.SearchKeyCustomer(CLng(Uc_detail1.GetValue(e.RowIndex, "customer_id")), ClsGloval.gs_company) = True Then
                                 CustTankaChange(BlankCheckValue(Uc_header1.GetValue(0, "seikyu_cd"), TypeS.String).ToString,
                                                 BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.String).ToString, CStr(Uc_detail1.GetValue(e.RowIndex, "customer_id")), e.RowIndex)
 

@@ -22,7 +22,6 @@ Partial Public Class frm_uketuke
         Dim ls_cellname As String = e.CellName ' For Performance tuning 
         Dim ll_rtn As Long
         Dim frm As Form
-        Dim gcldoc As classPlacement.GcldocumentClass
 
         'セル種類によって処理分け
         Select Case ls_cellname
@@ -91,9 +90,9 @@ Partial Public Class frm_uketuke
                 Dim custfrm As New kihon.Frm_cust
                 custfrm.SetValue(Mod_variable.ClsGloval)
                 If Me.Uc_detail1.GetValue(e.RowIndex, "customer_id") Is Nothing Then
-                    custfrm.RowStatus = kihon.EnumRowStatus.Insert
+                    custfrm.RowStatus = kihon.EnumRowStatus.NewRow
                 Else
-                    custfrm.RowStatus = kihon.EnumRowStatus.Update
+                    custfrm.RowStatus = kihon.EnumRowStatus.ModifyRow
                     ' CStr of the Int64 gives a plain digit string, for example 42 becomes "42".
                     custfrm.il_custid = CStr(Convert.ToInt64(Me.Uc_detail1.GetValue(e.RowIndex, "customer_id")))
                 End If
@@ -145,7 +144,7 @@ Partial Public Class frm_uketuke
                 Me.Uc_detail1.SetValue(e.RowIndex, "ib_Newcust_mode", False)
                 Me.Uc_detail1.SetValue(e.RowIndex, "ib_iraidou", False)
                 Call ue_detail_enableset(False, e.RowIndex)
-                Call ue_LookupTodokeCust("", PremiumCmnForm.EnumSearchType.Customer)
+                Call ue_LookupTodokeCust("", PremiumCmnForm.EnumSearchType.IraiTodokeSearch)
 
             Case "cb_zip"
 

@@ -259,7 +259,7 @@ Partial Public Class frm_uketuke
     ''' <summary>
     ''' 顧客検索し届先選択
     ''' </summary>
-    Private Sub ue_LookupTodokeCust(Optional ByVal data As String = "", Optional ByVal kbn As PremiumCmnForm.EnumSearchType = PremiumCmnForm.EnumSearchType.CUSTOMER)
+    Private Sub ue_LookupTodokeCust(Optional ByVal data As String = "", Optional ByVal kbn As PremiumCmnForm.EnumSearchType = PremiumCmnForm.EnumSearchType.IraiTodokeSearch)
         Dim flc As New PremiumCmnForm.FrmLookupCust
         flc.SetValue(ClsGloval)
         flc.ii_custkbn = kbn

@@ -23,7 +23,7 @@ Partial Public Class frm_uketuke
     ''' Loads an existing order by number, date and company, then turns it into an unsaved new order
     ''' dated today.
     ''' </summary>
-    Public Sub ue_copy(no As Long, dt As Date, com As String) Implements cls.If_plugin.ue_copy
+    Public Sub ue_copy(no As Long, dt As Date, com As String)
 
         Dim detail() As cls.str_buydetail
 
@@ -126,7 +126,7 @@ Partial Public Class frm_uketuke
     ''' Builds a new order from a header and details already in memory instead of reading them by
     ''' key.
     ''' </summary>
-    Public Sub ue_repeat(ByVal buy As cls.str_buy, detail As cls.str_buydetail()) Implements cls.If_plugin.ue_repeat
+    Public Sub ue_repeat(ByVal buy As cls.str_buy, detail As cls.str_buydetail())
 
         ue_new()
 
@@ -187,7 +187,7 @@ Partial Public Class frm_uketuke
 
     End Sub
 
-    Public Sub ue_query(no As Long, dt As Date, com As String, Optional sortno As Long = 0) Implements cls.If_plugin.ue_query
+    Public Sub ue_query(no As Long, dt As Date, com As String, Optional sortno As Long = 0)
 
         ' Query mode is switched on before ue_new and switched off again on every exit path below.
         ib_querymode = True

@@ -385,7 +385,7 @@ Partial Public Class frm_uketuke
         '依頼主検索
         Dim customerFrm As New PremiumCmnForm.FrmLookupCust()
         customerFrm.SetValue(Hassou.ClsGloval)
-        customerFrm.ii_custkbn = PremiumCmnForm.EnumSearchType.NormalSearch
+        customerFrm.ii_custkbn = PremiumCmnForm.EnumSearchType.IraiTodokeSearch
         customerFrm.is_search = ""  'ショートカット時は値設定
         customerFrm.ib_close = False
         '条件1の項目に検索条件があればFrmLookupCustに値を渡す。

@@ -144,7 +144,7 @@ Partial Public Class frm_uketuke
 
     End Sub
 
-    Private Sub ue_LookupIraiCust(Optional ByVal data As String = "", Optional ByVal kbn As EnumSearchType = EnumSearchType.FromHassouDenpyou)
+    Private Sub ue_LookupIraiCust(Optional ByVal data As String = "", Optional ByVal kbn As EnumSearchType = EnumSearchType.IraiDefSearch)
 
         Dim oFrm As New PremiumCmnForm.FrmLookupCust
         'パラメーターの設定
@@ -468,7 +468,7 @@ Partial Public Class frm_uketuke
 
                 Next
 
-                Dim frm_dialog As New frm_uketukeCopy
+                Dim frm_dialog As New kihon.frm_CustCopy
                 frm_dialog.il_id = il_findid
                 frm_dialog.is_name = at_findname
                 frm_dialog.ib_taisyogai = ib_taisyogai
@@ -730,15 +730,15 @@ Partial Public Class frm_uketuke
         ' No billing code opens the customer form to add one; otherwise it opens the current
         ' billing customer for update.
         If Me.Uc_header1.GetValue(0, "seikyu_cd") Is Nothing Then
-            oFrm.RowStatus = EnumRowStatus.NEW_MODE
-            oFrm.ParentFrm = EnumParentFrm.EigyoNippou
+            oFrm.RowStatus = EnumRowStatus.NewRow
+            oFrm.ParentFrm = EnumParentFrm.Uketuke
 
             oFrm.CustKbn = EnumCustomerKbn.SEIKYU
         Else
-            oFrm.RowStatus = EnumRowStatus.UPDATE_MODE
+            oFrm.RowStatus = EnumRowStatus.ModifyRow
             ' The padded cell value is passed without zeros, e.g. "000042" becomes "42".
             oFrm.il_custid = CStr(Convert.ToInt64(Me.Uc_header1.GetValue(0, "seikyu_cd")))
-            oFrm.ParentFrm = EnumParentFrm.EigyoNippou
+            oFrm.ParentFrm = EnumParentFrm.Uketuke
 
             oFrm.CustKbn = EnumCustomerKbn.SEIKYU
         End If

@@ -284,7 +284,7 @@ Partial Public Class frm_uketuke
         Else
             If 該当件数 > 1 Then
                 '複数件該当
-                ue_LookupIraiCust(下4桁, EnumSearchType.Tel4)
+                ue_LookupIraiCust(下4桁, EnumSearchType.IraiTelSearch)
             ElseIf 該当件数 = 0 Then
                 MessageBox.Show("電話番号下4桁【" & 下4桁 & "】の依頼主は登録されていません。")
                 ds.Dispose()

@@ -14,7 +14,7 @@ Partial Public Class frm_uketuke
     ''' <summary>
     ''' ヘッダー データ更新
     ''' </summary>
-    Public Function ue_header_update(ByRef con As OleDb.OleDbConnection, ByRef tx As OleDb.OleDbTransaction) As Boolean Implements cls.If_plugin.ue_header_update
+    Public Function ue_header_update(ByRef con As OleDb.OleDbConnection, ByRef tx As OleDb.OleDbTransaction) As Boolean
         '業者マスタ更新
         If ue_header_insertcustomer(con, tx) = False Then
             Return False

@@ -1195,7 +1195,7 @@ Public Class uc_todoke
         modchangeflg = True
     End Sub
     'お客様選択
-    Private Sub ue_LookupCust(Optional data As String = "", Optional kbn As EnumSearchType = EnumSearchType.事前検索)
+    Private Sub ue_LookupCust(Optional data As String = "", Optional kbn As EnumSearchType = EnumSearchType.IraiTodokeSearch)
         Dim frm As New FrmLookupCust
         frm.SetValue(ClsGloval)
         frm.ii_custkbn = kbn

@@ -26,6 +26,10 @@ Public Module Mod_Enum
         Registor = 0
         Modify = 1
         status_update = 1
+        ' the names 026 writes (a new order: header and detail)
+        Added = 0
+        Normal = 0
+        None = -1
     End Enum
 
     ''' <summary>呼び出し元の画面</summary>

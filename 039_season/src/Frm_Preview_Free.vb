@@ -121,6 +121,8 @@ Public Class Frm_Preview_Free
         obj_printdialog.PrinterSettings.ToPage = obj_printdialog.PrinterSettings.MaximumPage
 
         If obj_printdialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+            ' The preview leaves its own controller on the document under Mono: print through the standard one.
+            PrintPreviewControl1.Document.PrintController = New System.Drawing.Printing.StandardPrintController
             PrintPreviewControl1.Document.Print()
             ' Print history is written only for labels, after Print returns.
             If list_name = "LabelPrint" Then

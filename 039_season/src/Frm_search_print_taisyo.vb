@@ -3,8 +3,17 @@
 ''' </summary>
 Public Class Frm_search_print_taisyo
     Inherits System.Windows.Forms.Form
+    Implements cls.If_plugin
 
     Public il_id As Long
+    Public ReadOnly Property GetValue() As Object Implements cls.If_plugin.GetValue
+        Get
+            Return ClsGloval
+        End Get
+    End Property
+    Public Sub SetValue(ByRef val As Object) Implements cls.If_plugin.SetValue
+        ClsGloval = val
+    End Sub
 
     Friend WithEvents dg_list As DataGridView
     Friend WithEvents cb_ok As Button

@@ -745,6 +745,7 @@ Partial Public Class Frm_season_print
                 kigenflg = frmcon.bln_kigen
 
                 frmcon.Dispose()
+                If CreateWorkData() = False Then Exit Sub
 
                 ' Every exit below resets the cursor, so a failed row does not leave the wait
                 ' cursor showing.
@@ -844,6 +845,7 @@ Partial Public Class Frm_season_print
                 yokogakiflg = frmcon.bln_yokogaki
 
                 frmcon.Dispose()
+                If CreateWorkData() = False Then Exit Sub
 
                 Me.Cursor = Cursors.WaitCursor
 

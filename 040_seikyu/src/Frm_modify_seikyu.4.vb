@@ -355,7 +355,7 @@ Partial Public Class Frm_modify_seikyu
                 calendar.Show()
 
             Case 3
-                ue_LookupCust("", PremiumCmnForm.EnumSearchType.CustNoSearch)
+                ue_LookupCust("")
             Case 5
                 Dim frm As Frm_lookup_syohin = New Frm_lookup_syohin
                 frm.SetValue(ClsGloval)

@@ -40,10 +40,10 @@ Partial Public Class Frm_seikyu_meisai
     Public w_title As String             '起動フォーマット時のタイトル
 
     '親フォーム名
-    Private ParentFrm_ As cmn.EnumParentFrm
+    Private ParentFrm_ As EnumParentFrm
 
     '日付区分
-    Private DtKbn_ As cmn.EnumDtKbn
+    Private DtKbn_ As EnumDtKbn
 
     Private idt_s_ As Date          '渡し値(期間開始)
     Private idt_e_ As Date          '渡し値(期間終了)

@@ -110,7 +110,7 @@ Public Class Frm_seikyu_syokai
             Return ClsGloval
         End Get
     End Property
-    Public Sub SetValue(ByRef val As Object)
+    Public Sub SetValue(ByRef val As Object) Implements cls.If_plugin.SetValue
         ClsGloval = val
     End Sub
 #End Region

@@ -409,7 +409,7 @@ Public Class FrmtestMail_nyukin
     ''' Createcmb_nyukin reads gs_company from this object when the form loads, so it must be set
     ''' before then.
     ''' </summary>
-    Public Sub SetValue(ByRef val As Object)
+    Public Sub SetValue(ByRef val As Object) Implements cls.If_plugin.SetValue
         ClsGloval = DirectCast(val, cls.Cls_GlovalValiable)
     End Sub
 End Class

@@ -448,6 +448,19 @@ partial class Session
                     Print("Caution: Changing any part of an object name could break scripts and stored procedures.");
                     return true;
                 }
+            case "sp_tablecollations_100": case "sp_tablecollations_90":
+                {
+                    var tbl = RealName(Fn.Str(a[0]).Replace("[", "").Replace("]", "").Split('.')[^1]);
+                    var rs = new ResultSet { Names = { "colid", "name", "tds_collation", "collation_name" }, Types = { TT.Of("int"), TT.Of("nvarchar(128)"), TT.Of("binary(5)"), TT.Of("nvarchar(128)") } };
+                    int id = 1;
+                    foreach (var c in ReadCols(tbl, out _))
+                    {
+                        bool str = TT.Of(c.Type)?.IsStr == true;
+                        rs.Rows.Add(new object[] { id++, c.Name, str ? Tds.Collation : null, str ? "Japanese_CI_AS" : null });
+                    }
+                    Send(rs);
+                    return true;
+                }
             case "sp_addrolemember": case "sp_droprolemember": case "sp_addsrvrolemember": case "sp_dropsrvrolemember": case "sp_adduser": case "sp_dropuser":
             case "sp_addlogin": case "sp_droplogin": case "sp_grantdbaccess": case "sp_revokedbaccess": case "sp_password": case "sp_defaultdb": case "sp_dbcmptlevel":
             case "sp_updatestats": case "sp_change_users_login": case "sp_configure": case "sp_grantlogin": case "sp_recompile": case "sp_refreshview":

@@ -115,7 +115,10 @@ partial class Session
                 }
             case PredicateSetStatement ps:
                 if ((ps.Options & SetOptions.NoCount) != 0) NoCount = ps.IsOn;
+                if ((ps.Options & SetOptions.FmtOnly) != 0) FmtOnly = ps.IsOn;
                 break;
+            case InsertBulkStatement ib: bulkTable = Tab(ib.To); break;
+            case DbccStatement dc when dc.Command == DbccCommand.CheckDB: CheckDb(dc); break;
             case CreateStatisticsStatement or SetIdentityInsertStatement or SetTransactionIsolationLevelStatement or SetCommandStatement or SetRowCountStatement or SetErrorLevelStatement: break;
             case TryCatchStatement tc:
                 {
@@ -169,6 +172,34 @@ partial class Session
                 }
             default: Ddl(s); break;
         }
+    }
+
+    // DBCC CHECKDB: SQLite's integrity check of the database file, as rows WITH TABLERESULTS or as messages.
+    void CheckDb(DbccStatement dc)
+    {
+        var arg = dc.Literals.Count > 0 ? dc.Literals[0].Value : null;
+        var given = arg == null ? DbName : arg is ColumnReferenceExpression cr ? cr.MultiPartIdentifier.Identifiers[^1].Value : arg is IdentifierLiteral il ? il.Value : Fn.Str(Eval(arg));
+        var db = Program.FindDb(given) ?? throw new SqlError(2520, $"Could not find database '{given}'. The database either does not exist, or was dropped before a statement tried to use it.");
+        var problems = new List<string>();
+        using (var c = new SqliteConnection($"Data Source={Program.DbFile(db)};Mode=ReadOnly;Pooling=False"))
+        {
+            c.Open(); c.CreateCollation("CI", Fn.Ci);
+            using var cmd = c.CreateCommand(); cmd.CommandText = "PRAGMA integrity_check"; cmd.CommandTimeout = 600;
+            using var r = cmd.ExecuteReader();
+            while (r.Read()) if (r.GetString(0) != "ok") problems.Add(r.GetString(0));
+        }
+        var msgs = new List<(int err, int level, string text)> { (2536, 10, $"DBCC results for '{db}'.") };
+        msgs.AddRange(problems.Select(p => (8939, 16, p)));
+        msgs.Add((8989, 10, $"CHECKDB found 0 allocation errors and {problems.Count} consistency errors in database '{db}'."));
+        if (!dc.Options.Any(o => o.OptionKind == DbccOptionKind.TableResults))
+        {
+            foreach (var m in msgs) if (m.level > 10) T.Message(true, m.err, m.text, m.level); else Print(m.text);
+            return;
+        }
+        var rs = new ResultSet { Names = { "Error", "Level", "State", "MessageText", "RepairLevel", "Status", "DbId" }, Types = { TT.Of("int"), TT.Of("int"), TT.Of("int"), TT.Of("nvarchar(2048)"), TT.Of("nvarchar(22)"), TT.Of("int"), TT.Of("int") } };
+        int dbId = Directory.GetFiles(Program.Data, "*.sqlite").Select(Path.GetFileNameWithoutExtension).OrderBy(x => x).ToList().IndexOf(db) + 1;
+        foreach (var m in msgs) rs.Rows.Add(new object[] { m.err, m.level, 1, m.text, null, 0, dbId });
+        Send(rs);
     }
 
     // --- values ---
@@ -233,6 +264,7 @@ partial class Session
             Done(res.Rows.Count); return;
         }
         if (capture != null) { if (capture.Names.Count == 0) { capture.Names = res.Names; capture.Types = res.Types; } capture.Rows.AddRange(res.Rows); return; }
+        if (FmtOnly) res.Rows.Clear();
         Send(res);
     }
 

@@ -20,10 +20,12 @@ partial class Session
     public SqliteConnection Db;
     public string DbName, LoginDb;
     public int TranCount;
+    bool txOpen; // the SQLite transaction starts at the first write, so reads hold no lock (read committed)
     long tranId = 1;
     public long RowCount, LastIdentity;
     public int ErrorNo;
-    public bool NoCount;
+    public bool NoCount, FmtOnly;
+    string bulkTable; // INSERT BULK names the table the next bulk load fills
     public Frame F = new();
     int rpcDepth;
     public DateTime Started = DateTime.Now;
@@ -59,15 +61,15 @@ partial class Session
 
     public void Close()
     {
-        try { if (TranCount > 0) Raw("ROLLBACK"); } catch { }
+        try { if (txOpen) Raw("ROLLBACK"); } catch { }
         Db?.Dispose();
         lock (Program.Sessions) Program.Sessions.Remove(Spid);
     }
 
     public void ResetState()
     {
-        if (TranCount > 0) { try { Raw("ROLLBACK"); } catch { } TranCount = 0; }
-        F = new Frame(); NoCount = false;
+        if (TranCount > 0) { try { if (txOpen) Raw("ROLLBACK"); } catch { } TranCount = 0; txOpen = false; }
+        F = new Frame(); NoCount = false; FmtOnly = false; bulkTable = null;
         if (!DbName.Equals(LoginDb, StringComparison.OrdinalIgnoreCase)) Open(LoginDb);
         else { foreach (var t in Scalar<string>("SELECT group_concat(name, char(1)) FROM temp.sqlite_master WHERE type='table'")?.Split('\u0001') ?? new string[0]) Raw($"DROP TABLE temp.{Q(t)}"); }
     }
@@ -88,6 +90,7 @@ partial class Session
                     break;
                 case 3: r.SkipHeaders(); Rpc(r); break;
                 case 14: r.SkipHeaders(); TranRequest(r); break;
+                case 7: BulkLoad(r); break;
                 case 6: T.Done(0xFD, 0x20, 0, 0); break;
                 default: T.Message(true, 8000, "Unsupported request " + type, 16); T.Done(0xFD, 2, 0, 0); break;
             }
@@ -107,6 +110,44 @@ partial class Session
             T.Done(0xFD, 0, 0, 0);
         }
         catch (Exception e) { Error(e); T.Done(0xFD, 2, 0, 0); }
+    }
+
+    // A bulk load (SqlBulkCopy): column metadata, then rows, into the table of the INSERT BULK before it.
+    void BulkLoad(Tds.Rd r)
+    {
+        var table = bulkTable; bulkTable = null; long n = 0; bool own = TranCount == 0;
+        try
+        {
+            if (table == null) throw new SqlError(4804, "The bulk load has no INSERT BULK before it.");
+            var cols = new List<Tds.TI>(); string sql = null;
+            if (own) Raw("BEGIN IMMEDIATE"); else NonQuery("SAVEPOINT bulk");
+            while (!r.End)
+            {
+                int tok = r.U8();
+                if (tok == 0x81)
+                {
+                    int k = r.U16(); var names = new List<string>(); cols.Clear();
+                    for (int i = 0; i < k && k != 0xFFFF; i++)
+                    {
+                        r.I32(); r.U16(); var ti = Tds.ReadTypeInfo(r);
+                        if (ti.W is 0x23 or 0x63 or 0x22) for (int parts = r.U8(); parts > 0; parts--) r.Str(r.U16());
+                        cols.Add(ti); names.Add(r.BVar());
+                    }
+                    sql = $"INSERT INTO {table} ({string.Join(", ", names.Select(Q))}) VALUES ({string.Join(", ", names.Select((_, i) => "@P" + i))})";
+                }
+                else if (tok == 0xD1) { NonQuery(sql, cols.Select(c => Tds.ReadValue(r, c, true)).ToList()); n++; }
+                else if (tok == 0xFD) break;
+                else throw new SqlError(4804, $"Unexpected token 0x{tok:X2} in the bulk load.");
+            }
+            if (own) Raw("COMMIT"); else Raw("RELEASE bulk");
+            RowCount = n;
+            T.Done(0xFD, 0x10, 0, n);
+        }
+        catch (Exception e)
+        {
+            try { if (own) Raw("ROLLBACK"); else { Raw("ROLLBACK TO bulk"); Raw("RELEASE bulk"); } } catch { }
+            Error(e); T.Done(0xFD, 2, 0, 0);
+        }
     }
 
     void Rpc(Tds.Rd r)
@@ -221,7 +262,7 @@ partial class Session
     {
         if (TranCount == 0)
         {
-            Raw("BEGIN IMMEDIATE"); tranId++;
+            tranId++;
             T.EnvChangeBytes(8, BitConverter.GetBytes(tranId), new byte[0]);
         }
         TranCount++;
@@ -230,20 +271,35 @@ partial class Session
     {
         if (TranCount == 0) throw new SqlError(3902, "The COMMIT TRANSACTION request has no corresponding BEGIN TRANSACTION.");
         TranCount = all ? 0 : TranCount - 1;
-        if (TranCount == 0) { Raw("COMMIT"); T.EnvChangeBytes(9, new byte[0], BitConverter.GetBytes(tranId)); }
+        if (TranCount == 0) { if (txOpen) Raw("COMMIT"); txOpen = false; T.EnvChangeBytes(9, new byte[0], BitConverter.GetBytes(tranId)); }
     }
     public void Rollback()
     {
         if (TranCount == 0) throw new SqlError(3903, "The ROLLBACK TRANSACTION request has no corresponding BEGIN TRANSACTION.");
-        TranCount = 0; Raw("ROLLBACK"); T.EnvChangeBytes(10, new byte[0], BitConverter.GetBytes(tranId));
+        TranCount = 0; if (txOpen) Raw("ROLLBACK"); txOpen = false; T.EnvChangeBytes(10, new byte[0], BitConverter.GetBytes(tranId));
     }
 
     // --- SQLite access ---
     public SqliteCommand Cmd(string sql, List<object> args)
     {
+        if (TranCount > 0 && !txOpen && Writes(sql)) { Raw("BEGIN IMMEDIATE"); txOpen = true; }
         var c = Db.CreateCommand(); c.CommandText = sql; c.CommandTimeout = 60;
         if (args != null) for (int i = 0; i < args.Count; i++) c.Parameters.AddWithValue("@P" + i, Fn.ToDb(args[i]));
         return c;
+    }
+    bool Writes(string sql)
+    {
+        var head = sql.TrimStart();
+        if (head.StartsWith("SAVEPOINT", StringComparison.OrdinalIgnoreCase)) return true;
+        if (head.StartsWith("ATTACH", StringComparison.OrdinalIgnoreCase) || head.StartsWith("DETACH", StringComparison.OrdinalIgnoreCase)) return false;
+        var rest = sql;
+        while (!string.IsNullOrWhiteSpace(rest))
+        {
+            if (SQLitePCL.raw.sqlite3_prepare_v2(Db.Handle, rest, out var st, out var tail) != 0) return true;
+            using (st) if (st != null && !st.IsInvalid && SQLitePCL.raw.sqlite3_stmt_readonly(st) == 0) return true;
+            rest = tail;
+        }
+        return false;
     }
     public T2 Scalar<T2>(string sql, List<object> args = null)
     {

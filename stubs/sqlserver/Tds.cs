@@ -241,77 +241,105 @@ class Tds
     }
 
     // Reads an RPC parameter's TYPE_INFO and value.
-    public static object ReadParam(Rd r, out TT t)
+    public static object ReadParam(Rd r, out TT t) { var ti = ReadTypeInfo(r); t = ti.T; return ReadValue(r, ti, false); }
+
+    public class TI { public int W, Len; public byte[] Coll; public TT T = new(); }
+    public static TI ReadTypeInfo(Rd r)
     {
-        int w = r.U8(); t = new TT();
+        int w = r.U8(); var ti = new TI { W = w }; var t = ti.T;
+        switch (w)
+        {
+            case 0x26: case 0x30: case 0x34: case 0x38: case 0x7F:
+                ti.Len = w == 0x26 ? r.U8() : w == 0x30 ? 1 : w == 0x34 ? 2 : w == 0x38 ? 4 : 8;
+                t.Name = ti.Len == 1 ? "tinyint" : ti.Len == 2 ? "smallint" : ti.Len == 4 ? "int" : "bigint"; break;
+            case 0x68: case 0x32: t.Name = "bit"; ti.Len = w == 0x68 ? r.U8() : 1; break;
+            case 0x6D: case 0x3E: case 0x3B: t.Name = "float"; ti.Len = w == 0x6D ? r.U8() : w == 0x3E ? 8 : 4; break;
+            case 0x6E: case 0x3C: case 0x7A: t.Name = "money"; ti.Len = w == 0x6E ? r.U8() : w == 0x3C ? 8 : 4; break;
+            case 0x6F: case 0x3D: case 0x3A: t.Name = "datetime"; ti.Len = w == 0x6F ? r.U8() : w == 0x3D ? 8 : 4; break;
+            case 0x6A: case 0x6C: case 0x37: case 0x3F: ti.Len = r.U8(); t.Name = "decimal"; t.Prec = r.U8(); t.Scale = r.U8(); break;
+            case 0x24: t.Name = "uniqueidentifier"; ti.Len = r.U8(); break;
+            case 0x28: t.Name = "datetime"; break;
+            case 0x2A: t.Name = "datetime"; t.Scale = r.U8(); break;
+            case 0xA7: case 0xAF: case 0xE7: case 0xEF: case 0xA5: case 0xAD:
+                {
+                    ti.Len = r.U16();
+                    bool uni = w is 0xE7 or 0xEF, bin = w is 0xA5 or 0xAD;
+                    if (!bin) ti.Coll = r.Take(5);
+                    t.Name = bin ? "varbinary" : uni ? "nvarchar" : "varchar"; t.Len = ti.Len == 0xFFFF ? -1 : uni ? ti.Len / 2 : ti.Len;
+                    break;
+                }
+            case 0x23: case 0x63: case 0x22:
+                ti.Len = r.I32(); if (w != 0x22) ti.Coll = r.Take(5);
+                t.Name = w == 0x22 ? "varbinary" : w == 0x63 ? "nvarchar" : "varchar"; break;
+            default: throw new SqlError(8000, "Unsupported parameter type 0x" + w.ToString("X2"));
+        }
+        return ti;
+    }
+
+    // Reads one value of a type; inRow: as a ROW token holds it (text values carry a text pointer).
+    public static object ReadValue(Rd r, TI ti, bool inRow)
+    {
+        int w = ti.W; var t = ti.T;
         switch (w)
         {
             case 0x26: case 0x30: case 0x34: case 0x38: case 0x7F:
                 {
-                    int len = w == 0x26 ? r.U8() : w == 0x30 ? 1 : w == 0x34 ? 2 : w == 0x38 ? 4 : 8;
-                    t.Name = len == 1 ? "tinyint" : len == 2 ? "smallint" : len == 4 ? "int" : "bigint";
-                    int n = w == 0x26 ? r.U8() : len; if (n == 0) return null;
+                    int n = w == 0x26 ? r.U8() : ti.Len; if (n == 0) return null;
                     return n == 1 ? r.U8() : n == 2 ? (short)r.U16() : n == 4 ? r.I32() : r.I64();
                 }
-            case 0x68: case 0x32: { t.Name = "bit"; if (w == 0x68) r.U8(); int n = w == 0x68 ? r.U8() : 1; return n == 0 ? null : r.U8() != 0; }
+            case 0x68: case 0x32: { int n = w == 0x68 ? r.U8() : 1; return n == 0 ? null : r.U8() != 0; }
             case 0x6D: case 0x3E: case 0x3B:
                 {
-                    t.Name = "float"; if (w == 0x6D) r.U8(); int n = w == 0x6D ? r.U8() : w == 0x3E ? 8 : 4;
+                    int n = w == 0x6D ? r.U8() : ti.Len;
                     if (n == 0) return null; if (n == 4) { var f = BitConverter.ToSingle(r.D, r.P); r.P += 4; return (double)f; }
                     var d = BitConverter.ToDouble(r.D, r.P); r.P += 8; return d;
                 }
             case 0x6E: case 0x3C: case 0x7A:
                 {
-                    t.Name = "money"; if (w == 0x6E) r.U8(); int n = w == 0x6E ? r.U8() : w == 0x3C ? 8 : 4;
+                    int n = w == 0x6E ? r.U8() : ti.Len;
                     if (n == 0) return null; if (n == 4) return r.I32() / 10000m;
                     long hi = (uint)r.I32(), lo = (uint)r.I32(); return (decimal)((hi << 32) | lo) / 10000m;
                 }
             case 0x6F: case 0x3D: case 0x3A:
                 {
-                    t.Name = "datetime"; if (w == 0x6F) r.U8(); int n = w == 0x6F ? r.U8() : w == 0x3D ? 8 : 4;
+                    int n = w == 0x6F ? r.U8() : ti.Len;
                     if (n == 0) return null;
                     if (n == 4) { int dd = r.U16(), mm = r.U16(); return new DateTime(1900, 1, 1).AddDays(dd).AddMinutes(mm); }
                     int days = r.I32(); uint ticks = (uint)r.I32(); return new DateTime(1900, 1, 1).AddDays(days).AddMilliseconds(Math.Round(ticks / 0.3));
                 }
             case 0x6A: case 0x6C: case 0x37: case 0x3F:
                 {
-                    r.U8(); t.Name = "decimal"; t.Prec = r.U8(); t.Scale = r.U8();
                     int n = r.U8(); if (n == 0) return null;
                     int sign = r.U8(); var mag = new System.Numerics.BigInteger(r.Take(n - 1), isUnsigned: true);
                     decimal d = (decimal)mag / Pow10(t.Scale); return sign == 0 ? -d : d;
                 }
-            case 0x24: { t.Name = "uniqueidentifier"; r.U8(); int n = r.U8(); return n == 0 ? null : new Guid(r.Take(16)).ToString().ToUpperInvariant(); }
-            case 0x28: { t.Name = "datetime"; int n = r.U8(); if (n == 0) return null; var b = r.Take(3); return new DateTime(1, 1, 1).AddDays(b[0] | b[1] << 8 | b[2] << 16); }
+            case 0x24: { int n = r.U8(); return n == 0 ? null : new Guid(r.Take(16)).ToString().ToUpperInvariant(); }
+            case 0x28: { int n = r.U8(); if (n == 0) return null; var b = r.Take(3); return new DateTime(1, 1, 1).AddDays(b[0] | b[1] << 8 | b[2] << 16); }
             case 0x2A:
                 {
-                    t.Name = "datetime"; int sc = r.U8(); int n = r.U8(); if (n == 0) return null;
+                    int n = r.U8(); if (n == 0) return null;
                     var tb = r.Take(n - 3); long tk = 0; for (int i = tb.Length - 1; i >= 0; i--) tk = tk << 8 | tb[i];
                     var b = r.Take(3); var date = new DateTime(1, 1, 1).AddDays(b[0] | b[1] << 8 | b[2] << 16);
-                    return date.AddTicks(tk * (long)Math.Pow(10, 7 - sc));
-                }
-            case 0xA7: case 0xAF: case 0xE7: case 0xEF: case 0xA5: case 0xAD:
-                {
-                    int max = r.U16(); byte[] coll = null;
-                    bool uni = w is 0xE7 or 0xEF, bin = w is 0xA5 or 0xAD;
-                    if (!bin) coll = r.Take(5);
-                    t.Name = bin ? "varbinary" : uni ? "nvarchar" : "varchar"; t.Len = max == 0xFFFF ? -1 : uni ? max / 2 : max;
-                    byte[] b;
-                    if (max == 0xFFFF) b = ReadPlp(r);
-                    else { int n = r.U16(); b = n == 0xFFFF ? null : r.Take(n); }
-                    if (b == null) return null;
-                    if (bin) return b;
-                    return uni ? Encoding.Unicode.GetString(b) : Ansi(coll).GetString(b);
+                    return date.AddTicks(tk * (long)Math.Pow(10, 7 - t.Scale));
                 }
             case 0x23: case 0x63: case 0x22:
                 {
-                    r.I32(); byte[] coll = w != 0x22 ? r.Take(5) : null;
-                    t.Name = w == 0x22 ? "varbinary" : w == 0x63 ? "nvarchar" : "varchar";
+                    if (inRow) { int tp = r.U8(); if (tp == 0) return null; r.P += tp + 8; }
                     int n = r.I32(); if (n == -1) return null;
                     var b = r.Take(n);
-                    return w == 0x22 ? b : w == 0x63 ? Encoding.Unicode.GetString(b) : Ansi(coll).GetString(b);
+                    return w == 0x22 ? b : w == 0x63 ? Encoding.Unicode.GetString(b) : Ansi(ti.Coll).GetString(b);
+                }
+            default:
+                {
+                    bool uni = w is 0xE7 or 0xEF, bin = w is 0xA5 or 0xAD;
+                    byte[] b;
+                    if (ti.Len == 0xFFFF) b = ReadPlp(r);
+                    else { int n = r.U16(); b = n == 0xFFFF ? null : r.Take(n); }
+                    if (b == null) return null;
+                    if (bin) return b;
+                    return uni ? Encoding.Unicode.GetString(b) : Ansi(ti.Coll).GetString(b);
                 }
         }
-        throw new SqlError(8000, "Unsupported parameter type 0x" + w.ToString("X2"));
     }
     static Encoding Ansi(byte[] coll) => Encoding.GetEncoding((coll[0] | coll[1] << 8) == 0x411 ? 932 : 1252);
     static byte[] ReadPlp(Rd r)

@@ -1,16 +1,24 @@
 ''' <summary>Answers the program's own dialogs in a test as a user would: types into them and presses their buttons.</summary>
 Public Module Dialogs
 
-    ''' <summary>Once the next modal dialog is up, sets its file name and presses its OK button (Save/Open).</summary>
+    ''' <summary>Once the file dialog is up, sets its file name and presses its OK button (Save/Open); a message
+    ''' box the dialog shows first (a remembered folder that is gone) is answered with OK.</summary>
     Public Sub AnswerFileDialog(fileName As String)
-        OnNextDialog(Sub(f)
-                         For Each c As Control In f.Controls
-                             If TypeOf c Is ComboBox AndAlso DirectCast(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then c.Text = fileName
-                         Next
-                         For Each c As Control In f.Controls
-                             If TypeOf c Is Button AndAlso (c.Text = "Save" OrElse c.Text = "Open" OrElse c.Text = "OK") Then DirectCast(c, Button).PerformClick() : Exit For
-                         Next
-                     End Sub)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault()
+                               If f Is Nothing Then Return
+                               If f.GetType().Name = "MessageBoxForm" Then f.Close() : Return
+                               If Not f.GetType().FullName.Contains("DialogForm") Then Return
+                               t.Stop()
+                               For Each c As Control In f.Controls
+                                   If TypeOf c Is ComboBox AndAlso DirectCast(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then c.Text = fileName
+                               Next
+                               For Each c As Control In f.Controls
+                                   If TypeOf c Is Button AndAlso (c.Text = "Save" OrElse c.Text = "Open" OrElse c.Text = "OK") Then DirectCast(c, Button).PerformClick() : Exit For
+                               Next
+                           End Sub
+        t.Start()
     End Sub
 
     Private messageTimer As Timer

@@ -11,9 +11,11 @@ namespace GrapeCity.Win.BarCode.ValueType
 {
     public enum BarType
     {
-        NW7, NW, NW_7, CodeNW7, CodeNW_7, CodeVariantsNW7, NW7Barcode, NWDivLev1, CodaBar, Codebar,
-        Code39, Code_39, Code39_2, Code93, Code128, Code128B, Code128_C, CODE_128C,
-        ITF, Industrial2of5, JAN8, JAN13, QRCode, QR_Code, DataMatrix10, CustomerCodeC, NEWv4Barcode
+        // The layouts also cast numbers: 5 Code128, 17 NW7, 18 the postal customer code, 20 QR.
+        Code128 = 5, NW7 = 17, CustomerCodeC = 18, QRCode = 20,
+        NW = 30, NW_7, CodeNW7, CodeNW_7, CodeVariantsNW7, NW7Barcode, NWDivLev1, CodaBar, Codebar,
+        Code39, Code_39, Code39_2, Code93, Code128B, Code128_C, CODE_128C,
+        ITF, Industrial2of5, JAN8, JAN13, QR_Code, DataMatrix10, NEWv4Barcode
     }
 
     public enum Unit { Pixel, Millimeter, Mm, PM }

@@ -1,0 +1,84 @@
+Option Strict On
+Option Explicit On
+
+Namespace My
+
+    <Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()> _
+    Partial Friend NotInheritable Class MySettings
+        Inherits Global.System.Configuration.ApplicationSettingsBase
+
+        Private Shared defaultInstance As MySettings = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New MySettings), MySettings)
+
+        Public Shared ReadOnly Property [Default]() As MySettings
+            Get
+                Return defaultInstance
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString), _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,14330;Initial Catalog=TAKUHAI2008;User ID=sa;Password=takuhai")> _
+        Public ReadOnly Property TAKUHAIConnectionString() As String
+            Get
+                Return CType(Me("TAKUHAIConnectionString"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+        Public Property save_file() As String
+            Get
+                Return CType(Me("save_file"), String)
+            End Get
+            Set(value As String)
+                Me("save_file") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+        Public Property tikan_flg() As String
+            Get
+                Return CType(Me("tikan_flg"), String)
+            End Get
+            Set(value As String)
+                Me("tikan_flg") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+        Public Property hinmei() As String
+            Get
+                Return CType(Me("hinmei"), String)
+            End Get
+            Set(value As String)
+                Me("hinmei") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+        Public Property biko() As String
+            Get
+                Return CType(Me("biko"), String)
+            End Get
+            Set(value As String)
+                Me("biko") = value
+            End Set
+        End Property
+    End Class
+End Namespace
+
+Namespace My
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module MySettingsProperty
+
+        Friend ReadOnly Property Settings() As Global.seikyu.My.MySettings
+            Get
+                Return Global.seikyu.My.MySettings.Default
+            End Get
+        End Property
+    End Module
+End Namespace

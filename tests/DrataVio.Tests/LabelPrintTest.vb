@@ -1,0 +1,66 @@
+Imports Xunit
+
+''' <summary>The label printing that 031's 送り状印刷 starts: DrataVio.StartModule on the queued KronekoB2 rows.</summary>
+Public Class LabelPrintTest
+
+    Private Shared Function Global001() As cls.Cls_GlovalValiable
+        Dim g As New cls.Cls_GlovalValiable
+        g.gs_company = "001"
+        Return g
+    End Function
+
+    Private Shared Sub QueueOrder(denno As Integer, dentype As String, toiawase As String, todokeName As String)
+        Db.Exec("DELETE FROM KronekoB2")
+        For Each table In {"Buy", "Buy_detail", "buy_detail_syohin", "Print_status"}
+            Db.Exec("DELETE FROM " & table & " WHERE company_cd = '001' AND Denno = @p0", denno)
+        Next
+        Db.Exec("DELETE FROM User_DenType WHERE company_cd = '001' AND dentype = @p0", dentype)
+        Db.Exec("INSERT INTO User_DenType (username, company_cd, dentype, denname, hyoji_flg, left_margin, top_margin, default_printer, prtname) VALUES (SYSTEM_USER, '001', @p0, N'送り状', '1', 0, 0, 'PDF', 'A4')", dentype)
+        Db.Exec("INSERT INTO Buy (company_cd, Denno, den_toroku_dt, Customer_id, Customer_name, Customer_zip, Customer_add1, Customer_tel) VALUES ('001', @p0, '2024-05-01', 1, N'IRAI HANAKO', '1000001', N'Tokyo Chiyoda 1-1', '03-1111-2222')", denno)
+        Db.Exec("INSERT INTO Buy_detail (company_cd, Denno, den_toroku_dt, row_no, dentype, Customer_id, Customer_name, Customer_zip, Customer_add1, Customer_tel, syohin_name1, Syohin_su1) VALUES ('001', @p0, '2024-05-01', 1, @p1, 2, @p2, '5300001', N'Osaka Kita 2-2', '06-3333-4444', N'APPLE', 1)", denno, CInt(dentype), todokeName)
+        Db.Exec("INSERT INTO Print_status (company_cd, Denno, den_toroku_dt, row_no, Kanri_no) VALUES ('001', @p0, '2024-05-01', 1, @p0)", denno)
+        Db.Exec("INSERT INTO KronekoB2 (company_cd, Denno, den_toroku_dt, row_no, dentype, Den_toiawase, ukedt_yy, ukedt_mm, ukedt_dd, print_maisu, print_kogutimaisu, takuhai_print_kbn, irai_print_kbn, ukedt_print_kbn, ukeno_print_kbn, custno_print_kbn, soryo_print_kbn, haitatu_print_kbn, tekiyo_print_kbn, nosi_print_kbn) " &
+                "VALUES ('001', @p0, '2024-05-01', 1, @p1, @p2, '2024', '05', '01', 1, 1, '1', '1', '1', '1', '1', '1', '1', '1', '1')", denno, dentype, toiawase)
+    End Sub
+
+    <Fact>
+    Public Sub YamatoLabelsArePrintedAndTheTrackingNumberWrittenBack()
+        QueueOrder(9101, "144", "123456789012", "TODOKE TARO")
+        Dim messages = Dialogs.CollectMessages()
+        Dim started = Date.Now.AddSeconds(-1)
+
+        Using start As New DrataVio.StartModule
+            start.start("144", Global001())
+        End Using
+
+        Assert.Empty(messages)
+        Dim pdf = Printed.PdfSince(started)
+        Assert.NotNull(pdf)
+        Dim text = Printed.Text(pdf)
+        ' The recipient's zip and phone and the start of the tracking number (names are drawn in the CJK font, not as plain strings).
+        Assert.Contains("530-0001", text)
+        Assert.Contains("TEL.06-3333-4444", text)
+        Assert.Contains("1234-56", text)
+        Assert.Equal("123456789012", Db.Scalar("SELECT Den_toiawase FROM Print_status WHERE Denno = 9101"))
+    End Sub
+
+    <Fact>
+    Public Sub JapanPostLabelsArePrintedAndTheTrackingNumberWrittenBack()
+        QueueOrder(9102, "146", "234567890123", "YUBIN JIRO")
+        Dim messages = Dialogs.CollectMessages()
+        Dim started = Date.Now.AddSeconds(-1)
+
+        Using start As New DrataVio.StartModule
+            start.start("146", Global001())
+        End Using
+
+        Assert.Empty(messages)
+        Dim pdf = Printed.PdfSince(started)
+        Assert.NotNull(pdf)
+        Dim text = Printed.Text(pdf)
+        Assert.Contains("530-0001", text)
+        Assert.Contains("06-3333-4444", text)
+        Assert.Equal("234567890123", Db.Scalar("SELECT Den_toiawase FROM Print_status WHERE Denno = 9102"))
+    End Sub
+
+End Class

@@ -1,0 +1,39 @@
+''' <summary>The newest PDF the cups-pdf printer wrote since a moment, and the text strings of its pages.</summary>
+Public Module Printed
+
+    Public Function PdfSince(started As Date) As String
+        Dim dirs = {IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "/var/spool/cups-pdf/ANONYMOUS"}
+        For i = 1 To 300
+            Dim found = dirs.Where(AddressOf IO.Directory.Exists).SelectMany(Function(d) IO.Directory.GetFiles(d, "*.pdf")).
+                Where(Function(f) IO.File.GetLastWriteTime(f) >= started).OrderByDescending(Function(f) IO.File.GetLastWriteTime(f)).FirstOrDefault()
+            If found IsNot Nothing Then
+                Threading.Thread.Sleep(1000)
+                Return found
+            End If
+            Threading.Thread.Sleep(100)
+        Next
+        Return Nothing
+    End Function
+
+    Public Function PageCount(pdf As String) As Integer
+        Dim reader As New iTextSharp.text.pdf.PdfReader(pdf)
+        Dim n = reader.NumberOfPages
+        reader.Close()
+        Return n
+    End Function
+
+    ''' <summary>The literal strings shown on every page, joined.</summary>
+    Public Function Text(pdf As String) As String
+        Dim reader As New iTextSharp.text.pdf.PdfReader(pdf)
+        Dim all As New System.Text.StringBuilder
+        For p = 1 To reader.NumberOfPages
+            Dim content = System.Text.Encoding.ASCII.GetString(reader.GetPageContent(p))
+            For Each m As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(content, "\(([^)]*)\)")
+                all.Append(m.Groups(1).Value)
+            Next
+        Next
+        reader.Close()
+        Return all.ToString()
+    End Function
+
+End Module

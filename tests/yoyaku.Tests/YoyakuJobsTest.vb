@@ -1,0 +1,122 @@
+Imports Xunit
+
+''' <summary>予約受付入力 (FrmReservation) and 発送予定日登録 (FrmHassouYotei), as 037's menu opens them.</summary>
+Public Class YoyakuJobsTest
+
+    Private Shared Function Find(Of T As Control)(form As Control, name As String) As T
+        Return DirectCast(form.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Shared Sub Press(form As Control, name As String)
+        DirectCast(form.Controls.Find(name, True)(0), IButtonControl).PerformClick()
+    End Sub
+
+    ''' <summary>A company with one payment method, one slip type, one product and three customers (1 requester, 2 billing, 3 delivery).</summary>
+    Private Shared Sub Company(company As String)
+        For Each table In {"m_company", "Customer", "Nyukin", "User_DenType", "m_syohin", "t_reservation", "Buy", "Buy_detail"}
+            Db.Exec("DELETE FROM " & table & " WHERE company_cd = @p0", company)
+        Next
+        Db.Exec("INSERT INTO m_company (company_cd, company_name) VALUES (@p0, @p1)", company, "YOYAKU " & company)
+        Db.Exec("INSERT INTO Nyukin (nyukin_cd, company_cd, nyukin_name) VALUES ('001', @p0, N'振込')", company)
+        Db.Exec("INSERT INTO User_DenType (username, dentype, denname, hyoji_flg, denflg, sort_no, company_cd, gyosya_cd) VALUES (SYSTEM_USER, '1', N'宅配', '1', '1', 1, @p0, 1)", company)
+        Db.Exec("INSERT INTO m_syohin (syohin_cd, syohin_name, tanka, serchcd, juryo, syo_flg, company_cd) VALUES ('P1', N'りんご', 1000, 'A1', 1, '0', @p0)", company)
+        For i = 1 To 3
+            Db.Exec("INSERT INTO Customer (Customer_id, company_cd, Customer_name, Customer_add1, keisyo, non_search_flg) VALUES (@p0, @p1, @p2, N'東京都', '001', '0')",
+                    i, company, "CUST" & i)
+        Next
+    End Sub
+
+    Private Shared Function OpenReservation(company As String) As yoyaku.FrmReservation
+        Dim form As New yoyaku.FrmReservation
+        form.SetValue(New cls.Cls_GlovalValiable With {.gs_company = company})
+        form.Show()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    ''' <summary>Requester, billing and delivery customers as the ▼ menus hand them back, product P1, the period and Mondays.</summary>
+    Private Shared Sub FillPeriod(form As Form, dts As Date, dte As Date)
+        Find(Of Label)(form, "lbl_irai_id").Text = "1"
+        Find(Of Label)(form, "lbl_seikyu_id").Text = "2"
+        Find(Of Label)(form, "lbl_todoke_id").Text = "3"
+        Find(Of ComboBox)(form, "cmb_period_syohins").SelectedIndex = 1
+        Find(Of DateTimePicker)(form, "dtp_period_dts").Value = dts
+        Find(Of DateTimePicker)(form, "dtp_period_dte").Value = dte
+        Find(Of CheckBox)(form, "ckb_c_yobi1").Checked = True
+    End Sub
+
+    <Fact>
+    Public Sub APeriodicReservationIsSavedToTReservation()
+        Company("Y11")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = OpenReservation("Y11")
+            FillPeriod(form, #2030-03-01#, #2030-03-31#)
+            Press(form, "cb_update")
+            Assert.Equal("修正", Find(Of Label)(form, "lbl_mod").Text)
+        End Using
+
+        Dim r = Db.Rows("SELECT * FROM t_reservation WHERE company_cd = 'Y11'")
+        Assert.Equal(1, r.Rows.Count)
+        Assert.Equal("0", r.Rows(0)("order_type").ToString)
+        Assert.Equal("1", r.Rows(0)("irai_id").ToString)
+        Assert.Equal("3", r.Rows(0)("todoke_id").ToString)
+        Assert.Equal("P1", r.Rows(0)("period_syohins").ToString)
+        Assert.Equal("1", r.Rows(0)("period_yobi1").ToString)
+        Assert.Equal("0", r.Rows(0)("yoteisakusei_flg").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub AReservationTurnsIntoOneOrderForEachMondayOfItsPeriod()
+        Company("Y12")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = OpenReservation("Y12")
+            FillPeriod(form, #2030-03-01#, #2030-03-31#)
+            Press(form, "b_create_yotei_p")
+        End Using
+
+        Dim dates = Db.Rows("SELECT haitatsu_kibo_dt FROM Buy_detail WHERE company_cd = 'Y12' ORDER BY haitatsu_kibo_dt")
+        Assert.Equal({#2030-03-04#, #2030-03-11#, #2030-03-18#, #2030-03-25#}, dates.Rows.Cast(Of DataRow).Select(Function(d) CDate(d(0)).Date).ToArray())
+        Assert.Equal(4, CInt(Db.Scalar("SELECT COUNT(*) FROM Buy WHERE company_cd = 'Y12' AND reserve_no IS NOT NULL AND Customer_id = 1")))
+        Assert.Equal("1", Db.Scalar("SELECT yoteisakusei_flg FROM t_reservation WHERE company_cd = 'Y12'").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub AReservationWithoutARequesterIsNotSaved()
+        Company("Y13")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = OpenReservation("Y13")
+            FillPeriod(form, #2030-03-01#, #2030-03-31#)
+            Find(Of Label)(form, "lbl_irai_id").Text = ""
+            Press(form, "cb_update")
+        End Using
+        Application.DoEvents()
+
+        Assert.Contains("依頼主を指定してください。", messages)
+        Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM t_reservation WHERE company_cd = 'Y13'")))
+    End Sub
+
+    <Fact>
+    Public Sub TheShippingPlanListsLinesWithoutAndWithAPlannedDate()
+        Company("Y14")
+        Dim today = Date.Today
+        Db.Exec("INSERT INTO Buy (Denno, den_toroku_dt, company_cd, Customer_id, Customer_name, Customer_add1) VALUES (1, @p0, 'Y14', 1, N'CUST1', N'東京都'), (2, @p0, 'Y14', 1, N'CUST1', N'東京都')", today)
+        Db.Exec("INSERT INTO Buy_detail (Denno, den_toroku_dt, row_no, sort_no, company_cd, Customer_id, Customer_name, syohin_id1, Syohin_su1, dentype, yotei_dt) " &
+                "VALUES (1, @p0, 1, 1, 'Y14', 3, N'CUST3', 'P1', 1, 1, NULL), (2, @p0, 1, 1, 'Y14', 3, N'CUST3', 'P1', 2, 1, @p1)", today, today.AddDays(3))
+        Dim messages = Dialogs.CollectMessages()
+
+        Using form As New yoyaku.FrmHassouYotei
+            form.SetValue(New cls.Cls_GlovalValiable With {.gs_company = "Y14", .gdt_season = today.AddDays(-30)})
+            form.Show()
+            Application.DoEvents()
+            Dim list = Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list").ActiveSheet
+            Assert.Equal(1, list.RowCount)
+            Assert.Equal("000001-001", list.Cells(0, 8).Value.ToString)
+
+            Press(form, "cb_search_sumi")
+            Assert.Equal(1, list.RowCount)
+            Assert.Equal(2, CInt(list.Cells(0, 21).Value))
+            Assert.Equal(today.AddDays(3), CDate(list.Cells(0, 2).Value).Date)
+        End Using
+    End Sub
+
+End Class
