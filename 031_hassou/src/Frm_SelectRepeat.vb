@@ -150,7 +150,6 @@ Public Class Frm_SelectRepeat
         Dim form As New frm_uketuke(ClsGloval)
         form.SetValue(ClsGloval)
         form.ue_repeat(buy, detail)
-        Me.Hide()
         form.ShowDialog()
         form.Dispose()
         Me.Close()

@@ -1,0 +1,51 @@
+Imports GrapeCity.Win.MultiRow
+Imports Xunit
+
+''' <summary>注文受付登録: frm_uketuke as 037's menu opens it for a new order.</summary>
+Public Class OrderTest
+
+    Friend Shared Function OpenNew(company As String) As hassou.frm_uketuke
+        ProgramSettings.PointAtTestDatabase("hassou", "TAKUHAIPConnectionString")
+        Dim g = Ui.Glovals(company)
+        g.gs_inidenpyo = "101"
+        Dim form As New hassou.frm_uketuke(g)
+        form.SetValue(g)
+        form.ue_new()
+        form.Show()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    <Fact>
+    Public Sub NewOrderWithNewSenderAndRecipientIsSaved()
+        For Each table In {"Buy", "Buy_detail", "buy_detail_syohin", "Customer", "m_syohin", "User_DenType"}
+            Db.Exec("DELETE FROM " & table & " WHERE company_cd = '311'")
+        Next
+        Db.Exec("INSERT INTO m_syohin (syohin_cd, syohin_name, tanka, company_cd) VALUES ('A1', N'りんご', 1200, '311')")
+        Db.Exec("INSERT INTO User_DenType (username, dentype, denname, hyoji_flg, denflg, company_cd, sort_no) VALUES (SYSTEM_USER, '101', N'宅急便', '1', '1', '311', 1)")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = OpenNew("311")
+            Dim head = Ui.Find(Of GcMultiRow)(form, "Uc_header1")
+            Dim detail = Ui.Find(Of GcMultiRow)(form, "Uc_detail1")
+            Ui.Click(head, 0, "cb_new")
+            Ui.Type(head, 0, "customer_tel", "03-1111-2222")
+            Ui.Type(head, 0, "customer_name", "依頼花子")
+            Ui.Type(head, 0, "customer_add1", "東京都千代田区1-1")
+            Ui.Click(detail, 0, "cb_new")
+            Ui.Type(detail, 0, "customer_tel", "06-3333-4444")
+            Ui.Type(detail, 0, "customer_name", "届先太郎")
+            Ui.Type(detail, 0, "customer_add1", "大阪府大阪市北区2-2")
+            Ui.Type(detail, 0, "syohin_id1", "A1")
+            Ui.Press(form, "cb_save")
+        End Using
+        Dim buy = Db.Rows("SELECT Denno, Customer_id, Customer_name FROM Buy WHERE company_cd = '311'")
+        Assert.Equal(1, buy.Rows.Count)
+        Assert.Equal("依頼花子", buy.Rows(0)("Customer_name"))
+        Dim rows = Db.Rows("SELECT Customer_name, syohin_id1, syohin_name1, dentype FROM Buy_detail WHERE company_cd = '311'")
+        Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal("届先太郎", rows.Rows(0)("Customer_name"))
+        Assert.Equal("りんご", rows.Rows(0)("syohin_name1"))
+        Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM Customer WHERE company_cd = '311'")))
+    End Sub
+
+End Class
