@@ -3,7 +3,6 @@ Imports cls
 Imports cmn.calcCommon
 Imports cmn.cmnModule
 Imports cmn.modMSSSql
-Imports GlovalValiable.ClsGloval
 
 Public Class Cls_WebTakuhai
     Implements IDisposable
@@ -173,13 +172,13 @@ Public Class Cls_WebTakuhai
             ' drawn and the customer is inserted. Otherwise the stored id is reused, so a
             ' re-imported order does not create the customer again.
             If dr.Item("irai_id").ToString = Nothing Then
-                rtn = f_get_denno("ok", "ok", "お客様番号", customer_id, gs_company, "2", con, tx)
+                rtn = f_get_denno("ok", "ok", "お客様番号", customer_id, ClsGloval.gs_company, "2", con, tx)
                 If rtn = False Then
                     oClssql.Dispose()
                     c_irai.Dispose()
                     Return False
                 End If
-                rtn = c_irai.InsertCustomer(customer_id, gs_company, nyukin_cd, con, tx)
+                rtn = c_irai.InsertCustomer(customer_id, ClsGloval.gs_company, nyukin_cd, con, tx)
                 If rtn = False Then
                     oClssql.Dispose()
                     c_irai.Dispose()
@@ -258,14 +257,14 @@ Public Class Cls_WebTakuhai
                 If fg = True Then
                     todoke_id = customer_id
                 Else
-                    rtn = f_get_denno("ok", "ok", "お客様番号", todoke_id, gs_company, "2", con, tx)
+                    rtn = f_get_denno("ok", "ok", "お客様番号", todoke_id, ClsGloval.gs_company, "2", con, tx)
                     If rtn = False Then
                         oClssql.Dispose()
                         c_irai.Dispose()
                         c_todoke.Dispose()
                         Return False
                     End If
-                    rtn = c_todoke.InsertCustomer(todoke_id, gs_company, nyukin_cd, con, tx)
+                    rtn = c_todoke.InsertCustomer(todoke_id, ClsGloval.gs_company, nyukin_cd, con, tx)
                     If rtn = False Then
                         oClssql.Dispose()
                         c_irai.Dispose()
@@ -292,7 +291,7 @@ Public Class Cls_WebTakuhai
             ' Only the date part of the order date is kept as the header's registration date, and
             ' UpdateTyumon matches the header on it.
             buy.den_toroku_dt = CDate(dr.Item("orderdate")).ToString("yyyy/MM/dd")
-            buy.company_cd = gs_company
+            buy.company_cd = ClsGloval.gs_company
             buy.Customer_id = customer_id.ToString
             buy.Customer_name = c_irai.Cname
             buy.Customer_kana = c_irai.Ckana
@@ -369,7 +368,7 @@ Public Class Cls_WebTakuhai
         sql = "SELECT 0 as union_no, t_weborder_d.row, t_weborder_d.syoname, t_weborder_d.tanka, t_weborder_d.suryo, " & vbCrLf
         sql &= "t_weborder_d.syocd, t_weborder_d.syohin_id, m_syohin.syo_flg, m_syohin.kumiawase_flg " & vbCrLf
         sql &= "FROM t_weborder_d, m_syohin " & vbCrLf
-        sql &= "WHERE ( m_syohin.company_cd = '" & gs_company & "' ) and ( t_weborder_d.syohin_id = m_syohin.syohin_cd ) and " & vbCrLf
+        sql &= "WHERE ( m_syohin.company_cd = '" & ClsGloval.gs_company & "' ) and ( t_weborder_d.syohin_id = m_syohin.syohin_cd ) and " & vbCrLf
         sql &= "( ( t_weborder_d.orderno = " & denno.ToString & " ) and " & vbCrLf
         sql &= "( t_weborder_d.orderdate = '" & regdt.ToString("yyyy/MM/dd HH:mm:ss") & "' ) ) " & vbCrLf
         ' The second branch adds the cash-on-delivery fee as a pseudo detail row: item '998',
@@ -413,7 +412,7 @@ Public Class Cls_WebTakuhai
                     Case 1
                         syoD.row_no = rn.ToString
                         syoD.sort_no = rn.ToString
-                        syoD.company_cd = gs_company
+                        syoD.company_cd = ClsGloval.gs_company
                         syoD.Customer_id = todoke_id.ToString
                         syoD.Customer_name = c_todoke.Cname
                         syoD.Customer_kana = c_todoke.Ckana
@@ -546,7 +545,7 @@ Public Class Cls_WebTakuhai
         Dim sho(0) As cls.syohin_detail
         sho(0) = New cls.syohin_detail
         Dim sdb As New cls.Cls_syohin_detail
-        rtn = sdb.SearchKey(sho, gs_company, syo_cd)
+        rtn = sdb.SearchKey(sho, ClsGloval.gs_company, syo_cd)
         If rtn = False Then
             sdb.Dispose()
             Return False
@@ -603,7 +602,7 @@ Public Class Cls_WebTakuhai
         Dim sql As String
         sql = ""
         Dim dss As New DataSet
-        sql = "SELECT * FROM m_syohin WHERE company_cd = '" & gs_company & "' and syohin_cd = '998'"
+        sql = "SELECT * FROM m_syohin WHERE company_cd = '" & ClsGloval.gs_company & "' and syohin_cd = '998'"
 
         Dim rtn As Boolean
         rtn = MySqlSelect(sql, dss, True)
@@ -618,7 +617,7 @@ Public Class Cls_WebTakuhai
             ReDim coll(12)
             ReDim vals(12)
             coll(0) = "@company_cd"
-            vals(0) = gs_company
+            vals(0) = ClsGloval.gs_company
             coll(1) = "@syohin_cd"
             vals(1) = "998"
             coll(2) = "@syohin_name"
@@ -667,14 +666,14 @@ Public Class Cls_WebTakuhai
         Dim coll As String()
         Dim vals As String()
 
-        rtn = f_get_denno("se", "se", "請求書番号", seikyu_no, gs_company, "2", con, tx)
+        rtn = f_get_denno("se", "se", "請求書番号", seikyu_no, ClsGloval.gs_company, "2", con, tx)
         If rtn = False Then
             Return False
         End If
 
         Dim tax_kbn As String
         ' An AUTO tax setting is stored as "0" and any other setting as "1".
-        If gs_taxkbn = cls.Cls_GlovalValiable.EnumTaxKbn.AUTO Then
+        If ClsGloval.gs_taxkbn = cls.Cls_GlovalValiable.EnumTaxKbn.AUTO Then
             tax_kbn = "0"
         Else
             tax_kbn = "1"
@@ -685,7 +684,7 @@ Public Class Cls_WebTakuhai
         Dim hasu As String
         hasu = "0"
         Dim cl As New cls.Cls_company
-        rtn = cl.SearchKey(gs_company)
+        rtn = cl.SearchKey(ClsGloval.gs_company)
         If rtn = True Then
             hasu = cl.hasusyori_kbn
         End If
@@ -702,7 +701,7 @@ Public Class Cls_WebTakuhai
         sql &= "VALUES ( ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, " & vbCrLf
         sql &= "?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ? )"
         coll(0) = "@company_cd"
-        vals(0) = gs_company
+        vals(0) = ClsGloval.gs_company
         coll(1) = "@seikyu_no"
         vals(1) = seikyu_no.ToString
         coll(2) = "@seikyu_reg_dt"
@@ -748,7 +747,7 @@ Public Class Cls_WebTakuhai
         coll(22) = "@koshin_dt"
         vals(22) = ls_dt
         coll(23) = "@tax_rates"
-        vals(23) = gde_tax.ToString
+        vals(23) = ClsGloval.gde_tax.ToString
         coll(24) = "@tax_kbn"
         vals(24) = tax_kbn
         coll(25) = "@hasusyori_kbn"

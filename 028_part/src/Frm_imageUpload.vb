@@ -181,7 +181,6 @@ Public Class Frm_imageUpload
         If Not GetSQLCLIConnection(conn, True) Then
             Return
         End If
-        Dim sqlComm As SqlCommand
         Using sqlComm = New SqlCommand()
             sqlComm.Connection = conn
             conn.Open()
@@ -283,7 +282,6 @@ Public Class Frm_imageUpload
         If Not GetSQLCLIConnection(conn, True) Then
             Return
         End If
-        Dim sqlComm As SqlCommand
         Using sqlComm = New SqlCommand()
             sqlComm.Connection = conn
             conn.Open()

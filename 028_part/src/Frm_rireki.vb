@@ -34,7 +34,7 @@ Public Class Frm_rireki
 
     End Sub
 
-    Private Sub RirekiGet()
+    Public Sub RirekiGet()
         Dim SQL As String
 
         SQL = "select dt, num  from TelRireki"

@@ -268,8 +268,8 @@ Public Class Frm_taiou_search
                         dm_model.AddRows(li_row, 1)
 
                         'データセット（顧客名)
-                        If BlankCheckValue(reader("Customer_name"), TypeS.Numeric) <> "" Then
-                            dm_model.SetValue(li_row, 1, BlankCheckValue(reader("Customer_name"), TypeS.Numeric))
+                        If BlankCheckValue(reader("Customer_name"), TypeS.Str) <> "" Then
+                            dm_model.SetValue(li_row, 1, BlankCheckValue(reader("Customer_name"), TypeS.Str))
                         End If
 
 
@@ -300,33 +300,33 @@ Public Class Frm_taiou_search
                         End If
 
                         '対応内容
-                        If BlankCheckValue(reader("taiou_naiyo"), TypeS.Numeric) <> "" Then
-                            dm_model.SetValue(li_row, 5, BlankCheckValue(reader("taiou_naiyo"), TypeS.Numeric))
+                        If BlankCheckValue(reader("taiou_naiyo"), TypeS.Str) <> "" Then
+                            dm_model.SetValue(li_row, 5, BlankCheckValue(reader("taiou_naiyo"), TypeS.Str))
                         End If
 
                         'エラー/カテゴリ3
-                        If BlankCheckValue(reader("category3_name"), TypeS.Numeric) <> "" Then
-                            dm_model.SetValue(li_row, 6, BlankCheckValue(reader("category3_name"), TypeS.Numeric))
+                        If BlankCheckValue(reader("category3_name"), TypeS.Str) <> "" Then
+                            dm_model.SetValue(li_row, 6, BlankCheckValue(reader("category3_name"), TypeS.Str))
                         End If
 
                         '発生IO
-                        If BlankCheckValue(reader("hassei_io"), TypeS.Numeric) <> "" Then
+                        If BlankCheckValue(reader("hassei_io"), TypeS.Str) <> "" Then
                             dm_model.SetValue(li_row, 7, reader("hassei_io"))
                         End If
 
                         '商品
-                        If BlankCheckValue(reader("syohin_name"), TypeS.Numeric) <> "" Then
-                            dm_model.SetValue(li_row, 8, BlankCheckValue(reader("syohin_name"), TypeS.Numeric))
+                        If BlankCheckValue(reader("syohin_name"), TypeS.Str) <> "" Then
+                            dm_model.SetValue(li_row, 8, BlankCheckValue(reader("syohin_name"), TypeS.Str))
                         End If
 
                         'カテゴリ１
-                        If BlankCheckValue(reader("category1_name"), TypeS.Numeric) <> "" Then
-                            dm_model.SetValue(li_row, 9, BlankCheckValue(reader("category1_name"), TypeS.Numeric))
+                        If BlankCheckValue(reader("category1_name"), TypeS.Str) <> "" Then
+                            dm_model.SetValue(li_row, 9, BlankCheckValue(reader("category1_name"), TypeS.Str))
                         End If
 
                         'カテゴリ２
-                        If BlankCheckValue(reader("category2_name"), TypeS.Numeric) <> "" Then
-                            dm_model.SetValue(li_row, 10, BlankCheckValue(reader("category2_name"), TypeS.Numeric))
+                        If BlankCheckValue(reader("category2_name"), TypeS.Str) <> "" Then
+                            dm_model.SetValue(li_row, 10, BlankCheckValue(reader("category2_name"), TypeS.Str))
                         End If
 
                         'O/S

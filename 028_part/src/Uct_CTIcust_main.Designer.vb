@@ -821,7 +821,7 @@ Partial Class Uct_CTIcust_main
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents txt_Customer_zip As System.Windows.Forms.MaskedTextBox
     Friend WithEvents txt_Customer_fax As ExTextBoxs.ExTextBox
-    Friend WithEvents txt_Customer_tel As ExTextBoxs.ExTextBox
+    Public WithEvents txt_Customer_tel As ExTextBoxs.ExTextBox
     Friend WithEvents txt_Customer_add3 As ExTextBoxs.ExTextBox
     Friend WithEvents txt_Customer_add2 As ExTextBoxs.ExTextBox
     Friend WithEvents txt_Customer_name2 As ExTextBoxs.ExTextBox

@@ -224,6 +224,7 @@ Partial Class Frm_Menu
         Me.tp_hassou.Padding = New System.Windows.Forms.Padding(3)
         Me.tp_hassou.Size = New System.Drawing.Size(845, 459)
         Me.tp_hassou.TabBackgroundImage = CType(resources.GetObject("tp_hassou.TabBackgroundImage"), System.Drawing.Image)
+        Me.tp_hassou.Text = "注文・発送"
         Me.tp_hassou.TabIndex = 7
         Me.tp_hassou.TabStyle = New GrapeCity.Win.Containers.TabStyle(System.Drawing.SystemColors.Control, System.Drawing.Color.Empty, New System.Drawing.Font("メイリオ", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte)), GrapeCity.Win.Common.TextEffect.Normal, GrapeCity.Win.Common.TextHAlign.Near, GrapeCity.Win.Common.TextVAlign.Center, GrapeCity.Win.Common.ImageAlign.Near, GrapeCity.Win.Common.TextWrapMode.Normal, GrapeCity.Win.Common.EllipsisMode.None, Nothing, Nothing, New GrapeCity.Win.Common.Margins(0, 0, 0, 0), New System.Drawing.Size(85, 47))
         Me.tp_hassou.UseVisualStyleBackColor = True
@@ -408,6 +409,7 @@ Partial Class Frm_Menu
         Me.tp_hassou_v3.Padding = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.tp_hassou_v3.Size = New System.Drawing.Size(845, 459)
         Me.tp_hassou_v3.TabBackgroundImage = CType(resources.GetObject("tp_hassou_v3.TabBackgroundImage"), System.Drawing.Image)
+        Me.tp_hassou_v3.Text = "送り状印刷"
         Me.tp_hassou_v3.TabIndex = 0
         Me.tp_hassou_v3.TabStyle = New GrapeCity.Win.Containers.TabStyle(System.Drawing.SystemColors.Control, System.Drawing.Color.Empty, Nothing, GrapeCity.Win.Common.TextEffect.Normal, GrapeCity.Win.Common.TextHAlign.Near, GrapeCity.Win.Common.TextVAlign.Center, GrapeCity.Win.Common.ImageAlign.Near, GrapeCity.Win.Common.TextWrapMode.Normal, GrapeCity.Win.Common.EllipsisMode.None, Nothing, Nothing, New GrapeCity.Win.Common.Margins(0, 0, 0, 0), New System.Drawing.Size(85, 47))
         Me.tp_hassou_v3.UseVisualStyleBackColor = True
@@ -501,6 +503,7 @@ Partial Class Frm_Menu
         Me.tp_hassou_seal.Padding = New System.Windows.Forms.Padding(3)
         Me.tp_hassou_seal.Size = New System.Drawing.Size(845, 459)
         Me.tp_hassou_seal.TabBackgroundImage = CType(resources.GetObject("tp_hassou_seal.TabBackgroundImage"), System.Drawing.Image)
+        Me.tp_hassou_seal.Text = "送り状印刷"
         Me.tp_hassou_seal.TabIndex = 11
         Me.tp_hassou_seal.TabStyle = New GrapeCity.Win.Containers.TabStyle(System.Drawing.SystemColors.Control, System.Drawing.Color.Empty, New System.Drawing.Font("メイリオ", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte)), GrapeCity.Win.Common.TextEffect.Normal, GrapeCity.Win.Common.TextHAlign.Near, GrapeCity.Win.Common.TextVAlign.Center, GrapeCity.Win.Common.ImageAlign.Near, GrapeCity.Win.Common.TextWrapMode.Normal, GrapeCity.Win.Common.EllipsisMode.None, Nothing, Nothing, New GrapeCity.Win.Common.Margins(0, 0, 0, 0), New System.Drawing.Size(85, 47))
         Me.tp_hassou_seal.UseVisualStyleBackColor = True
@@ -594,6 +597,7 @@ Partial Class Frm_Menu
         Me.tp_kanri.Padding = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.tp_kanri.Size = New System.Drawing.Size(845, 459)
         Me.tp_kanri.TabBackgroundImage = CType(resources.GetObject("tp_kanri.TabBackgroundImage"), System.Drawing.Image)
+        Me.tp_kanri.Text = "発送管理"
         Me.tp_kanri.TabIndex = 9
         Me.tp_kanri.TabStyle = New GrapeCity.Win.Containers.TabStyle(System.Drawing.SystemColors.Control, System.Drawing.Color.Empty, Nothing, GrapeCity.Win.Common.TextEffect.Normal, GrapeCity.Win.Common.TextHAlign.Near, GrapeCity.Win.Common.TextVAlign.Center, GrapeCity.Win.Common.ImageAlign.Near, GrapeCity.Win.Common.TextWrapMode.Normal, GrapeCity.Win.Common.EllipsisMode.None, Nothing, Nothing, New GrapeCity.Win.Common.Margins(0, 0, 0, 0), New System.Drawing.Size(85, 47))
         Me.tp_kanri.UseVisualStyleBackColor = True
@@ -797,6 +801,7 @@ Partial Class Frm_Menu
         Me.tp_seikyu.SingleBorderColor = System.Drawing.SystemColors.Control
         Me.tp_seikyu.Size = New System.Drawing.Size(845, 459)
         Me.tp_seikyu.TabBackgroundImage = CType(resources.GetObject("tp_seikyu.TabBackgroundImage"), System.Drawing.Image)
+        Me.tp_seikyu.Text = "請求・入金"
         Me.tp_seikyu.TabIndex = 1
         Me.tp_seikyu.TabStyle = New GrapeCity.Win.Containers.TabStyle(System.Drawing.SystemColors.Control, System.Drawing.Color.Empty, Nothing, GrapeCity.Win.Common.TextEffect.Normal, GrapeCity.Win.Common.TextHAlign.Near, GrapeCity.Win.Common.TextVAlign.Center, GrapeCity.Win.Common.ImageAlign.Near, GrapeCity.Win.Common.TextWrapMode.Normal, GrapeCity.Win.Common.EllipsisMode.None, Nothing, Nothing, New GrapeCity.Win.Common.Margins(0, 0, 0, 0), New System.Drawing.Size(85, 47))
         Me.tp_seikyu.UseVisualStyleBackColor = True
@@ -977,6 +982,7 @@ Partial Class Frm_Menu
         Me.tp_syukei.Padding = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.tp_syukei.Size = New System.Drawing.Size(845, 459)
         Me.tp_syukei.TabBackgroundImage = CType(resources.GetObject("tp_syukei.TabBackgroundImage"), System.Drawing.Image)
+        Me.tp_syukei.Text = "集計"
         Me.tp_syukei.TabIndex = 2
         Me.tp_syukei.TabStyle = New GrapeCity.Win.Containers.TabStyle(System.Drawing.SystemColors.Control, System.Drawing.Color.Empty, Nothing, GrapeCity.Win.Common.TextEffect.Normal, GrapeCity.Win.Common.TextHAlign.Near, GrapeCity.Win.Common.TextVAlign.Center, GrapeCity.Win.Common.ImageAlign.Near, GrapeCity.Win.Common.TextWrapMode.Normal, GrapeCity.Win.Common.EllipsisMode.None, Nothing, Nothing, New GrapeCity.Win.Common.Margins(0, 0, 0, 0), New System.Drawing.Size(85, 47))
         Me.tp_syukei.UseVisualStyleBackColor = True
@@ -1043,6 +1049,7 @@ Partial Class Frm_Menu
         Me.tp_season.Padding = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.tp_season.Size = New System.Drawing.Size(845, 459)
         Me.tp_season.TabBackgroundImage = CType(resources.GetObject("tp_season.TabBackgroundImage"), System.Drawing.Image)
+        Me.tp_season.Text = "シーズン"
         Me.tp_season.TabIndex = 4
         Me.tp_season.TabStyle = New GrapeCity.Win.Containers.TabStyle(System.Drawing.SystemColors.Control, System.Drawing.Color.Empty, Nothing, GrapeCity.Win.Common.TextEffect.Normal, GrapeCity.Win.Common.TextHAlign.Near, GrapeCity.Win.Common.TextVAlign.Center, GrapeCity.Win.Common.ImageAlign.Near, GrapeCity.Win.Common.TextWrapMode.Normal, GrapeCity.Win.Common.EllipsisMode.None, Nothing, Nothing, New GrapeCity.Win.Common.Margins(0, 0, 0, 0), New System.Drawing.Size(85, 47))
         Me.tp_season.UseVisualStyleBackColor = True
@@ -1186,6 +1193,7 @@ Partial Class Frm_Menu
         Me.tp_etc.SingleBorderColor = System.Drawing.SystemColors.Control
         Me.tp_etc.Size = New System.Drawing.Size(845, 459)
         Me.tp_etc.TabBackgroundImage = CType(resources.GetObject("tp_etc.TabBackgroundImage"), System.Drawing.Image)
+        Me.tp_etc.Text = "取込・予約"
         Me.tp_etc.TabIndex = 8
         Me.tp_etc.TabStyle = New GrapeCity.Win.Containers.TabStyle(System.Drawing.SystemColors.Control, System.Drawing.Color.Empty, Nothing, GrapeCity.Win.Common.TextEffect.Normal, GrapeCity.Win.Common.TextHAlign.Near, GrapeCity.Win.Common.TextVAlign.Center, GrapeCity.Win.Common.ImageAlign.Near, GrapeCity.Win.Common.TextWrapMode.Normal, GrapeCity.Win.Common.EllipsisMode.None, Nothing, Nothing, New GrapeCity.Win.Common.Margins(0, 0, 0, 0), New System.Drawing.Size(85, 47))
         Me.tp_etc.UseVisualStyleBackColor = True

@@ -79,7 +79,7 @@ Partial Public Class Frm_Menu
     ''' </summary>
     Dim is_hiduke As Date
     'LINK 追加 20150629
-    Private ListCompany As List(Of String)
+    Private ListCompany As New List(Of String)
     'LINK 追加 20150629
 
 #End Region

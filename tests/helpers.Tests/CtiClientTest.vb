@@ -1,0 +1,110 @@
+Imports Xunit
+
+''' <summary>CTIClient.exe: an incoming call from the phone system, the contact records and their attachments.</summary>
+Public Class CtiClientTest
+
+    Private Shared Function Find(Of T As Control)(form As Control, name As String) As T
+        Return DirectCast(form.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Shared Function WaitFor(Of T As Form)() As T
+        Dim limit = DateTime.Now.AddSeconds(10)
+        While DateTime.Now < limit
+            Application.DoEvents()
+            Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+            If f IsNot Nothing Then Return f
+            Threading.Thread.Sleep(50)
+        End While
+        Return Nothing
+    End Function
+
+    Private Shared Function Gloval() As cls.Cls_GlovalValiable
+        Return New cls.Cls_GlovalValiable With {.gs_company = "001"}
+    End Function
+
+    <Fact>
+    Public Sub AnIncomingCallIsLoggedAndOpensTheCallersRecord()
+        Db.Exec("INSERT INTO Customer (Customer_id, company_cd, Customer_name, Customer_kana, Customer_tel, non_search_flg, send_flg) VALUES (9912301, '001', N'着信太郎', N'ﾁｬｸｼﾝﾀﾛｳ', '03-7777-1234', '0', '1')")
+        Db.Exec("IF NOT EXISTS (SELECT * FROM User_DenType WHERE company_cd = '001' AND username = SYSTEM_USER AND syoki_flg = '1') INSERT INTO User_DenType (username, company_cd, dentype, denname, hyoji_flg, syoki_flg) VALUES (SYSTEM_USER, '001', 96, N'着信', '1', '1')")
+        cmn.cmnModule.SetIniFile("CTI", "CTI", "1")
+        cmn.cmnModule.SetIniFile("CTI", "port", "0")
+        Dim messages = Dialogs.CollectMessages()
+
+        Using form As New Frm_rireki
+            form.Show()
+            CtiMain.Rireki = form
+            CtiMain.Start(form)
+            Using phone As New Net.Sockets.TcpClient("127.0.0.1", CtiMain.CtiClient.Port)
+                Dim w As New IO.StreamWriter(phone.GetStream())
+                w.WriteLine("0377771234")
+                w.Flush()
+                Dim cti = WaitFor(Of Frm_Cti)()
+                Assert.NotNull(cti)
+                Assert.Equal("着信太郎", Find(Of Control)(cti, "txt_customer_name").Text)
+                cti.Close()
+            End Using
+            CtiMain.CtiClient.Close()
+
+            Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM TelRireki WHERE num = '0377771234'")))
+            Dim sheet = Find(Of FarPoint.Win.Spread.FpSpread)(form, "FpSpread1").ActiveSheet
+            Assert.Equal("0377771234", CStr(sheet.Cells(0, 1).Value))
+            Assert.Equal("着信太郎", CStr(sheet.Cells(0, 2).Value))
+        End Using
+        cmn.cmnModule.SetIniFile("CTI", "CTI", "0")
+    End Sub
+
+    <Fact>
+    Public Sub AContactRecordIsSavedAndFound()
+        Db.Exec("INSERT INTO Customer (Customer_id, company_cd, Customer_name, Customer_kana, Customer_tel, non_search_flg, send_flg) VALUES (9912302, '001', N'対応花子', N'ﾀｲｵｳﾊﾅｺ', '03-7777-5678', '0', '1')")
+        Dim messages = Dialogs.CollectMessages()
+
+        Using detail As New frm_taiou_detail(Gloval())
+            detail.is_custid = "9912302"
+            detail.Show()
+            Find(Of Control)(detail, "txt_dt").Text = DateTime.Today.ToString("yyyy/MM/dd")
+            Find(Of Control)(detail, "rtxt_taiou").Text = "配達日の問い合わせ"
+            Find(Of Button)(detail, "cb_update").PerformClick()
+        End Using
+        Assert.Equal("配達日の問い合わせ", Db.Scalar("SELECT taiou_naiyo FROM t_taiou_naiyo WHERE Customer_id = 9912302 AND company_cd = '001'"))
+
+        Using search As New Frm_taiou_search(Gloval())
+            search.Show()
+            Find(Of Control)(search, "txt_dts").Text = DateTime.Today.ToString("yyyy/MM/dd")
+            Find(Of Control)(search, "txt_dte").Text = DateTime.Today.ToString("yyyy/MM/dd")
+            Find(Of Button)(search, "cb_search").PerformClick()
+            Dim sheet = Find(Of FarPoint.Win.Spread.FpSpread)(search, "fp_list").ActiveSheet
+            Dim found = False
+            For r = 0 To sheet.RowCount - 1
+                For c = 0 To sheet.ColumnCount - 1
+                    If CStr(sheet.Cells(r, c).Value) = "配達日の問い合わせ" Then found = True
+                Next
+            Next
+            Assert.True(found, String.Join(" / ", messages))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnAttachedFileIsStoredAndReadBack()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "添付テスト.txt")
+        IO.File.WriteAllText(file, "attached contents")
+        Dim messages = Dialogs.CollectMessages()
+
+        Using form As New Frm_imageUpload
+            form.SetValue(Gloval())
+            form.is_cust = "9912303"
+            form.is_seq = "1"
+            form.Show()
+            Dialogs.AnswerFileDialog(file)
+            Find(Of Button)(form, "pbInsert").PerformClick()
+            Assert.Equal("添付テスト.txt", Db.Scalar("SELECT File_Names FROM cust_document WHERE Customer_id = 9912303 AND company_cd = '001'"))
+
+            Dim sheet = Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list").ActiveSheet
+            Assert.Equal(1, sheet.RowCount)
+            sheet.AddSelection(0, 0, 1, 1)
+            Find(Of Button)(form, "pbRetrieve").PerformClick()
+        End Using
+        Dim copy = IO.Path.Combine(My.Application.Info.DirectoryPath, "temp", "添付テスト.txt")
+        Assert.Equal("attached contents", IO.File.ReadAllText(copy))
+    End Sub
+
+End Class
