@@ -19,4 +19,7 @@ Public Enum EnumSearchType
     CustKanaSearch = 6
     ''' <summary>得意先メモ検索</summary>
     CustMemoSearch = 7
+    ' the names 026 writes
+    OldIrai = 0
+    type_tourokuname = 1
 End Enum

@@ -120,7 +120,7 @@ Public Class Frm_irai
 #End Region
 
 
-    Public Sub ue_query(ByVal id As Long) Implements cls.If_plugin.ue_query
+    Public Sub ue_query(ByVal id As Long)
         ' The Long id is stored as its string form, and GetData copies it to Buy.Customer_id.
         il_custid = id
         If Not Uct_cust1.ue_query(il_custid) Then Exit Sub

@@ -898,6 +898,12 @@ Public Class Frm_syohin
         End Select
     End Sub
 
+    ''' <summary>Routes Enter from the cell editor to fp_list_KeyDown and keeps the value before the edit.</summary>
+    Private Sub fp_list_EditModeOn(sender As Object, e As EventArgs)
+        AddHandler fp_list.EditingControl.KeyDown, AddressOf fp_list_KeyDown
+        maevalue = BlankCheckValue(fps_list.Cells(fps_list.ActiveRowIndex, fps_list.ActiveColumnIndex).Value, TypeS.ForH).ToString
+    End Sub
+
     ''' <summary>
     ''' Runs when a cell edit ends. A product code change triggers a lookup for its slot. A quantity
     ''' or price change recalculates that row's amount. Only a quantity change recomputes shipping,

@@ -86,8 +86,8 @@ Partial Public Class Uct_cust
             Me.cm_meisyo.Items.Clear()
 
             For iLoop = 0 To dblret - 1
-                TelDatabase.GetInfo2(iLoop, stOutCode, stInstCode, stName, stZipCode, stPostInst, stPhone, stmeisyo1, stmeisyo2,
-                                 stmeisyo3, stmeisyo4, stmeisyo5, stmeisyo6)
+                TelDatabase.GetInfo2(iLoop, stOutCode, stInstCode, stName, stmeisyo2, stZipCode, stmeisyo3, stmeisyo4, stmeisyo5,
+                                 stmeisyo6, stmeisyo1, stPostInst)
 
                 TelData(0, iLoop) = stInstCode
                 TelData(1, iLoop) = stmeisyo2
@@ -783,7 +783,7 @@ Partial Public Class Uct_cust
         SearchAdress("", ken, city)
     End Sub
 
-    Private Sub cb_seikyu_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cb_seikyu_Click(sender As System.Object, e As System.EventArgs) Handles cb_seikyu.Click
         Dim ofrm = New PremiumCmnForm.FrmLookupSeikyu
         ofrm.SetValue(Mod_variable.ClsGloval)
         ofrm.ParentFrm = EnumParentFrm.Syori

@@ -163,7 +163,7 @@ namespace GrapeCity.Win.Calendar
         public HolidayStyleCollection HolidayStyles { get; set; } = new HolidayStyleCollection();
         public string[] ActiveHolidayStyles { get; set; }
         public new DayOfWeek FirstDayOfWeek { get; set; }
-        public WeekdaysStyle Weekdays { get; set; }
+        public WeekdaysStyle Weekdays { get; set; } = new WeekdaysStyle(Enumerable.Range(0, 7).Select(i => new DayOfWeekStyle("", ReflectTitle.None, new SubStyle(), WeekFlags.None)).ToArray());
         public Style ControlStyle { get; set; }
         public Style HeaderStyle { get; set; }
         public Style ItemStyle { get; set; }

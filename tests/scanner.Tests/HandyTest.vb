@@ -1,0 +1,122 @@
+Imports FarPoint.Win.Spread
+Imports Xunit
+
+''' <summary>Handy: the order wizard Form1 opens (sender, recipient, date and slip, products, print), on company 261.</summary>
+Public Class HandyTest
+
+    Private Shared Function Find(Of T As Control)(form As Control, name As String) As T
+        Return DirectCast(form.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Shared Sub Press(form As Control, name As String)
+        DirectCast(form.Controls.Find(name, True)(0), IButtonControl).PerformClick()
+    End Sub
+
+    Private Shared ReadOnly waiting As New List(Of Timer)
+
+    ''' <summary>Runs the action on the window of that class once it is shown (on the UI thread).</summary>
+    Private Shared Sub OnForm(typeName As String, action As Action(Of Form))
+        Dim t As New Timer With {.Interval = 200}
+        waiting.Add(t)
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType().Name = typeName AndAlso x.Visible)
+                               If f Is Nothing Then Return
+                               t.Stop()
+                               action(f)
+                           End Sub
+        t.Start()
+    End Sub
+
+    Private Shared Sub Person(form As Control, tel As String, name As String, zip As String, add As String)
+        Find(Of TextBox)(form, "txt_Customer_tel").Text = tel
+        Find(Of TextBox)(form, "txt_customer_name").Text = name
+        Find(Of MaskedTextBox)(form, "txt_Customer_zip").Text = zip
+        Find(Of TextBox)(form, "txt_Customer_add1").Text = add
+    End Sub
+
+    ''' <summary>Presses the step's 次へ; when the step stays open (its next step refused or failed), goes back out of it.</summary>
+    Private Shared Sub NextStep(form As Form)
+        Press(form, "btn_next")
+        If form.Visible Then Press(form, "btn_close")
+    End Sub
+
+    Private Shared Sub Company(company As String)
+        For Each table In {"Buy", "Buy_detail", "buy_detail_syohin", "Print_status", "Customer", "m_syohin", "m_company"}
+            Db.Exec("DELETE FROM " & table & " WHERE company_cd = @p0", company)
+        Next
+        Db.Exec("DELETE FROM User_DenType WHERE company_cd = @p0", company)
+        Db.Exec("INSERT INTO m_company (company_cd, company_name) VALUES (@p0, 'HANDY SHOP')", company)
+        Db.Exec("INSERT INTO User_DenType (username, company_cd, dentype, denname, hyoji_flg, denflg, sort_no, left_margin, top_margin, default_printer, prtname) " &
+                "VALUES (SYSTEM_USER, @p0, '51', 'TAKUHAI', '1', '1', 1, 0, 0, 'PDF', 'A4')", company)
+        Db.Exec("INSERT INTO m_syohin (company_cd, syohin_cd, syohin_name, tanka, print_flg) VALUES (@p0, 'H1', 'APPLE', 1200, 1)", company)
+    End Sub
+
+    ''' <summary>Walks the wizard from the sender to the print, each step as its own dialog, and ends it.</summary>
+    Private Shared Function RunWizard(glovals As cls.Cls_GlovalValiable) As List(Of String)
+        Dim messages = Dialogs.CollectMessages()
+        Dim irai As New Handy.Frm_irai
+        irai.SetValue(glovals)
+        irai.Show()
+        Application.DoEvents()
+        Person(irai, "03-1111-2222", "IRAI HANAKO", "100-0001", "TOKYO CHIYODA 1-1")
+        OnForm("Frm_todoke",
+            Sub(todoke)
+                Person(todoke, "06-3333-4444", "TODOKE TARO", "530-0001", "OSAKA KITA 2-2")
+                OnForm("Frm_kibobi",
+                    Sub(kibobi)
+                        Find(Of ComboBox)(kibobi, "cbo_dentype").SelectedIndex = 1
+                        OnForm("Frm_syohin",
+                            Sub(syohin)
+                                Dim sheet = Find(Of FpSpread)(syohin, "fp_list").ActiveSheet
+                                sheet.Cells(0, 2).Value = "H1"
+                                sheet.Cells(0, 4).Value = "APPLE"
+                                sheet.Cells(1, 2).Value = 2
+                                sheet.Cells(1, 6).Value = 1200
+                                OnForm("Frm_printjoken",
+                                    Sub(joken)
+                                        OnForm("Frm_afterprint", Sub(after) Press(after, "btn_finish"))
+                                        NextStep(joken)
+                                    End Sub)
+                                NextStep(syohin)
+                            End Sub)
+                        NextStep(kibobi)
+                    End Sub)
+                NextStep(todoke)
+            End Sub)
+        NextStep(irai)
+        waiting.ForEach(Sub(t) t.Stop())
+        waiting.Clear()
+        irai.Dispose()
+        Return messages
+    End Function
+
+    <Fact>
+    Public Sub WizardSavesTheOrderInOneGo()
+        Company("261")
+        RunWizard(New cls.Cls_GlovalValiable With {.gs_company = "261", .gs_inidenpyo = "51", .gs_nyukin = "001"})
+        Dim buy = Db.Rows("SELECT Denno, Customer_id, Customer_name FROM Buy WHERE company_cd = '261'")
+        Assert.Equal(1, buy.Rows.Count)
+        Assert.Equal("IRAI HANAKO", buy.Rows(0)("Customer_name"))
+        Dim detail = Db.Rows("SELECT Denno, Customer_id, Customer_name, syohin_id1, Syohin_su1, dentype FROM Buy_detail WHERE company_cd = '261'")
+        Assert.Equal(1, detail.Rows.Count)
+        Assert.Equal("TODOKE TARO", detail.Rows(0)("Customer_name"))
+        Assert.Equal("H1", detail.Rows(0)("syohin_id1"))
+        Assert.Equal(2, CInt(CStr(detail.Rows(0)("Syohin_su1"))))
+        Assert.Equal(buy.Rows(0)("Denno").ToString, detail.Rows(0)("Denno").ToString)
+        Assert.NotEqual(buy.Rows(0)("Customer_id").ToString, detail.Rows(0)("Customer_id").ToString)
+        Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM Customer WHERE company_cd = '261'")))
+    End Sub
+
+    <Fact>
+    Public Sub TrialRefusesTheFortyFirstCustomer()
+        Company("262")
+        Dim have = CInt(Db.Scalar("SELECT COUNT(*) FROM Customer"))
+        For i = have + 1 To 41
+            Db.Exec("INSERT INTO Customer (company_cd, Customer_id, Customer_name) VALUES ('262', @p0, 'TRIAL')", 1000 + i)
+        Next
+        Dim messages = RunWizard(New cls.Cls_GlovalValiable With {.gs_company = "262", .gs_inidenpyo = "51", .gs_taiken = True})
+        Assert.Contains("体験版のため、これ以上登録を行うことができません。", messages)
+        Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM Buy WHERE company_cd = '262'")))
+    End Sub
+
+End Class
