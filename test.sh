@@ -1,6 +1,6 @@
 #!/bin/bash
 # Builds everything and runs the VB xunit tests under Mono in Xvfb against a fresh stand-in database.
-# Ends with one line of its own: "N passed, N failed".
+# Ends with one line of its own: "N passed, N failed". ONLY=NAME runs NAME.Tests.dll alone.
 source "$(dirname "$0")/tools/env.sh"
 cd "$ROOT"
 if ! dotnet build premium.sln -nologo -v q -clp:ErrorsOnly; then echo "build failed"; echo "0 passed, 1 failed"; exit 1; fi
@@ -22,7 +22,7 @@ RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.cons
 cd "$RUN"
 # One process per test assembly: Mono's WinForms does not survive a second AppDomain in one process.
 status=0 crashed=0
-for tests in *.Tests.dll; do
+for tests in ${ONLY:-*}.Tests.dll; do
   timeout 900 xvfb-run -a mono "$RUNNER" "$tests" -noshadow -parallel none -xml "${tests%.dll}.xml" 2>&1 | grep -v "X locale modifiers"
   [ "${PIPESTATUS[0]}" = 0 ] || status=1
   [ -f "${tests%.dll}.xml" ] || { echo "$tests: the runner ended without results"; crashed=$((crashed + 1)); }
