@@ -1,9 +1,10 @@
 #!/bin/bash
 # Builds everything and runs the VB xunit tests under Mono in Xvfb against a fresh stand-in database.
-# Ends with one line of its own: "N passed, N failed". ONLY=NAME runs NAME.Tests.dll alone.
+# Ends with one line of its own: "N passed, N failed". ONLY=NAME builds and runs tests/NAME.Tests alone.
 source "$(dirname "$0")/tools/env.sh"
 cd "$ROOT"
-if ! dotnet build premium.sln -nologo -v q -clp:ErrorsOnly; then echo "build failed"; echo "0 passed, 1 failed"; exit 1; fi
+TARGET=premium.sln; [ -n "$ONLY" ] && TARGET=tests/$ONLY.Tests/$ONLY.Tests.vbproj
+if ! dotnet build $TARGET -nologo -v q -clp:ErrorsOnly; then echo "build failed"; echo "0 passed, 1 failed"; exit 1; fi
 
 PORT=$((14340 + RANDOM % 600))
 while (exec 3<>/dev/tcp/127.0.0.1/$PORT) 2>/dev/null; do PORT=$((PORT + 1)); done
