@@ -102,12 +102,15 @@ Public Class CopyToolsTest
     Public Sub RepaireChecksTheDatabaseAndLeavesItInUse()
         Dim messages = Dialogs.CollectMessages()
 
+        Dim shown As String
         Using form As New Repaire.DBRepaire
             form.Show()
             Find(Of Button)(form, "Button1").PerformClick()
+            shown = Find(Of TextBox)(form, "TextBox1").Text
         End Using
 
         Assert.Equal({"完了しました"}, messages.ToArray())
+        Assert.Contains("CHECKDB found 0 allocation errors and 0 consistency errors in database 'TAKUHAI2008'.", shown)
         Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM m_company WHERE company_cd = '001'")))
     End Sub
 

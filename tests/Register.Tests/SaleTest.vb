@@ -49,6 +49,24 @@ Public Class SaleTest
     End Sub
 
     <Fact>
+    Public Sub TheA5ReceiptPrintsTheSaleAndItsCopyOnOneSheet()
+        SetGlobal("gstrRecceipt", "PRINT")
+        SetSetting("Receptmode", "A5")
+        Dim messages = Dialogs.CollectMessages()
+        Dim form = OpenRegister(10000)
+        Enter(Find(Of TextBox)(form, "txtBarCode"), "100000000100500")
+        Dim started = Date.Now.AddSeconds(-1)
+        Total(form, "1000")
+        CloseRegister(form, 10500)
+
+        Assert.Empty(messages)
+        Assert.Equal(500, CInt(Db.Scalar("SELECT change_amount FROM t_uriage_h")))
+        Dim pdf = PdfSince(started)
+        Assert.NotNull(pdf)
+        Assert.Equal(1, PageCount(pdf))
+    End Sub
+
+    <Fact>
     Public Sub TheFloatAndTheCashCheckAreRecordedAndTheCheckSlipPrinted()
         SetGlobal("gstrSyogo", "PRINT")
         SetSetting("Receptmode", "58mm")

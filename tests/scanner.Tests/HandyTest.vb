@@ -46,8 +46,8 @@ Public Class HandyTest
         Next
         Db.Exec("DELETE FROM User_DenType WHERE company_cd = @p0", company)
         Db.Exec("INSERT INTO m_company (company_cd, company_name) VALUES (@p0, 'HANDY SHOP')", company)
-        Db.Exec("INSERT INTO User_DenType (username, company_cd, dentype, denname, hyoji_flg, denflg, sort_no, left_margin, top_margin, default_printer, prtname) " &
-                "VALUES (SYSTEM_USER, @p0, '51', 'TAKUHAI', '1', '1', 1, 0, 0, 'PDF', 'A4')", company)
+        Db.Exec("INSERT INTO User_DenType (username, company_cd, dentype, denname, hyoji_flg, denflg, syoki_flg, sort_no, left_margin, top_margin, default_printer, prtname) " &
+                "VALUES (SYSTEM_USER, @p0, '51', 'TAKUHAI', '1', '1', '1', 1, 0, 0, 'PDF', 'A4')", company)
         Db.Exec("INSERT INTO m_syohin (company_cd, syohin_cd, syohin_name, tanka, print_flg) VALUES (@p0, 'H1', 'APPLE', 1200, 1)", company)
     End Sub
 
@@ -91,9 +91,14 @@ Public Class HandyTest
     End Function
 
     <Fact>
-    Public Sub WizardSavesTheOrderInOneGo()
+    Public Sub WizardSavesTheOrderInOneGoAndPrintsItsSlip()
         Company("261")
-        RunWizard(New cls.Cls_GlovalValiable With {.gs_company = "261", .gs_inidenpyo = "51", .gs_nyukin = "001"})
+        Dim started = Date.Now
+        Dim messages = RunWizard(New cls.Cls_GlovalValiable With {.gs_company = "261", .gs_inidenpyo = "51", .gs_nyukin = "001"})
+        Assert.Empty(messages)
+        Dim pdf = Printed.PdfSince(started)
+        Assert.NotNull(pdf)
+        Assert.Contains("TODOKE TARO", Printed.Text(pdf))
         Dim buy = Db.Rows("SELECT Denno, Customer_id, Customer_name FROM Buy WHERE company_cd = '261'")
         Assert.Equal(1, buy.Rows.Count)
         Assert.Equal("IRAI HANAKO", buy.Rows(0)("Customer_name"))
