@@ -140,4 +140,37 @@ Public Class MasterTest
         Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM Customer WHERE company_cd = '827' AND non_search_flg = '1'")))
     End Sub
 
+    <Fact>
+    Public Sub PrefectureFeesAreMadeAndCopiedWithTheWizard()
+        For Each ken In {(1, "北海道", "北海道"), (13, "東京都", "関東")}
+            If CInt(Db.Scalar("SELECT COUNT(*) FROM KEN_DATA WHERE ID = @p0", ken.Item1)) = 0 Then
+                Db.Exec("INSERT INTO KEN_DATA (KEN_NAME, BUNRUI_NAME, ID, SORTNO_TAKUHAI, SORTNO) VALUES (@p0, @p1, @p2, @p2, @p2)", ken.Item2, ken.Item3, ken.Item1)
+            End If
+        Next
+        Db.Exec("INSERT INTO DenType (dentype, denname, hyoji_flg, denflg, sort_no, company_cd) VALUES ('K1', N'宅急便', '1', '1', 1, '840')")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = Open(Of kihon.Frm_ken_soryo)("840")
+            Dim grid = Find(Of FpSpread)(form, "fp_list")
+            For Each step1 In {("cb_new", "A"), ("cb_copy", "B")}
+                Printed.WhenShown("Frm_ken_soryo_wiz", Sub(wiz)
+                                                            Find(Of ComboBox)(wiz, "cbo_group").Text = step1.Item2
+                                                            Find(Of ComboBox)(wiz, "cbo_juryo").Text = "2"
+                                                            ' A click moves the focus to the button before its page is hidden.
+                                                            Find(Of Control)(wiz, "cb_next").Select()
+                                                            Press(wiz, "cb_next")
+                                                            If step1.Item1 = "cb_copy" Then Press(wiz, "cb_next")
+                                                        End Sub)
+                Press(form, step1.Item1)
+                Dim tokyo = Enumerable.Range(0, grid.ActiveSheet.RowCount).First(Function(r) CStr(grid.ActiveSheet.Cells(r, 0).Value) = "東京都")
+                If step1.Item1 = "cb_new" Then Type(grid, tokyo, 3, "1200")
+                Press(form, "cb_update")
+            Next
+        End Using
+        Dim rows = Db.Rows("SELECT soryo_group, juryo, soryo FROM m_ken_soryo WHERE company_cd = '840' AND dentype = 'K1' AND ken_id = 13 ORDER BY soryo_group")
+        Assert.Equal(2, rows.Rows.Count)
+        Assert.Equal({"A", "B"}, rows.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("soryo_group"))))
+        Assert.All(rows.Rows.Cast(Of DataRow), Sub(r) Assert.Equal(1200, CInt(r("soryo"))))
+        Assert.Equal(2D, CDec(rows.Rows(0)("juryo")))
+    End Sub
+
 End Class

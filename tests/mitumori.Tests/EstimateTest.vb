@@ -14,7 +14,7 @@ Public Class EstimateTest
     End Sub
 
     Friend Shared Sub Estimate(com As String, no As Integer, regdt As Date, ParamArray amounts() As Integer)
-        Db.Exec("INSERT INTO t_mitumori_h (company_cd, mitumori_no, reg_dt, Customer_id, kenmei, sakusei_dt, tax) VALUES (@p0, @p1, @p2, 1, @p3, @p2, 0)",
+        Db.Exec("INSERT INTO t_mitumori_h (company_cd, mitumori_no, reg_dt, Customer_id, kenmei, sakusei_dt, tax, tax_kbn, tax_rate, t_hasusyori) VALUES (@p0, @p1, @p2, 1, @p3, @p2, 0, '1', 0.1, '0')",
                 com, no, regdt, "件名" & no)
         For i = 0 To amounts.Length - 1
             Db.Exec("INSERT INTO t_mitumori_d (company_cd, mitumori_no, reg_dt, row_no, sort_no, syohin_name, suryo, tanka, amount) VALUES (@p0, @p1, @p2, @p3, @p3, @p4, 1, @p5, @p5)",

@@ -1,0 +1,115 @@
+Imports FarPoint.Win.Spread
+Imports Xunit
+
+''' <summary>The tabs of the customer screen, opened for a stored customer as the search screen's 修正 button opens it.</summary>
+Public Class CustomerTabsTest
+
+    Private Shared Function OpenCustomer(company As String, id As Long) As kihon.Frm_cust
+        ProgramSettings.PointAtTestDatabase("kihon", "TAKUHAIConnectionString")
+        Db.Exec("INSERT INTO Customer (Customer_id, company_cd, Customer_name, Customer_kana, Customer_tel, non_search_flg, send_flg) VALUES (@p0, @p1, N'親', N'ｵﾔ', '0311110000', '0', '1')", id, company)
+        Dim glovals As Object = New cls.Cls_GlovalValiable With {.gs_company = company}
+        Dim frm As New kihon.Frm_cust With {
+            .il_custid = CStr(id),
+            .ParentFrm = kihon.EnumParentFrm.Customer,
+            .CustKbn = kihon.EnumCustomerKbn.All,
+            .RowStatus = kihon.EnumRowStatus.ModifyRow}
+        frm.SetValue(glovals)
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    Private Shared Function Tab(frm As Form, radio As String, panel As String) As Control
+        MasterTest.Find(Of RadioButton)(frm, radio).Checked = True
+        Application.DoEvents()
+        Return MasterTest.Find(Of Control)(frm, panel)
+    End Function
+
+    ''' <summary>The child customer screen a tab opens: a name and phone typed, saved, closed.</summary>
+    Private Shared Sub SaveChild(child As Form, name As String)
+        MasterTest.Find(Of Control)(child, "txt_Customer_tel").Text = "0322223333"
+        MasterTest.Find(Of Control)(child, "txt_customer_name").Text = name
+        MasterTest.Find(Of Control)(child, "txt_Customer_kana").Text = "ｺ"
+        MasterTest.Press(child, "cb_update")
+        child.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RecipientIsAddedAndLinked()
+        Dim messages = Dialogs.CollectMessages()
+        Using frm = OpenCustomer("831", 900)
+            Dim panel = Tab(frm, "rb_todoke", "Uct_cust_todoke1")
+            Dialogs.OnNextDialog(Sub(child) SaveChild(child, "届け先一郎"))
+            MasterTest.Press(panel, "cb_new")
+            Assert.Equal(1, MasterTest.Find(Of FpSpread)(panel, "fp_list").ActiveSheet.RowCount)
+        End Using
+        Dim rows = Db.Rows("SELECT c.Customer_name, c.receive_flg FROM Combination m JOIN Customer c ON c.Customer_id = m.Todoke_id AND c.company_cd = m.company_cd WHERE m.company_cd = '831' AND m.Irainin_id = 900")
+        Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal("届け先一郎", rows.Rows(0)("Customer_name"))
+        Assert.Equal("1", rows.Rows(0)("receive_flg").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub FamilyMemberJoinsTheHousehold()
+        Dim messages = Dialogs.CollectMessages()
+        Using frm = OpenCustomer("832", 900)
+            Dim panel = Tab(frm, "rb_kazoku", "Uct_cust_kazoku1")
+            Dialogs.OnNextDialog(Sub(child) SaveChild(child, "家族花子"))
+            MasterTest.Press(panel, "cb_new")
+        End Using
+        Dim rows = Db.Rows("SELECT Customer_name, setai_cd FROM Customer WHERE company_cd = '832' ORDER BY Customer_id")
+        Assert.Equal(2, rows.Rows.Count)
+        Assert.All(rows.Rows.Cast(Of DataRow), Sub(r) Assert.Equal(900, CInt(r("setai_cd"))))
+    End Sub
+
+    <Fact>
+    Public Sub ContactRecordIsSaved()
+        Dim messages = Dialogs.CollectMessages()
+        Using frm = OpenCustomer("833", 5)
+            Dim panel = Tab(frm, "rb_taiou", "Uct_cust_taiou1")
+            MasterTest.Press(panel, "cb_detail_add")
+            Dim grid = MasterTest.Find(Of FpSpread)(panel, "fp_list")
+            MasterTest.Type(grid, 0, 0, "2024/05/01")
+            MasterTest.Type(grid, 0, 2, "電話で問合せ")
+            MasterTest.Press(frm, "cb_update")
+        End Using
+        Dim rows = Db.Rows("SELECT taiou_dt, taiou_naiyo FROM t_taiou_naiyo WHERE company_cd = '833' AND Customer_id = 5")
+        Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal("電話で問合せ", rows.Rows(0)("taiou_naiyo"))
+        Assert.Equal(New Date(2024, 5, 1), CDate(rows.Rows(0)("taiou_dt")).Date)
+    End Sub
+
+    <Fact>
+    Public Sub CustomerPriceIsSavedFromTheProductList()
+        Db.Exec("INSERT INTO m_syohin (company_cd, syohin_cd, syohin_name, tanka) VALUES ('834', 'T01', N'みかん', 1000)")
+        Dim messages = Dialogs.CollectMessages()
+        Using frm = OpenCustomer("834", 5)
+            Dim panel = Tab(frm, "rb_tanka", "Uct_cust_tanka1")
+            Dialogs.OnNextDialog(Sub(lookup)
+                                     Dim list = MasterTest.Find(Of FpSpread)(lookup, "fp_list").ActiveSheet
+                                     list.Cells(0, 0).Value = True
+                                     MasterTest.Press(lookup, "Button1")
+                                 End Sub)
+            MasterTest.Press(panel, "cb_detail_add")
+            Dim grid = MasterTest.Find(Of FpSpread)(panel, "fp_list")
+            Assert.Equal(1, grid.ActiveSheet.RowCount)
+            MasterTest.Type(grid, 0, 3, "800")
+            MasterTest.Press(frm, "cb_update")
+        End Using
+        Assert.Equal(800, CInt(Db.Scalar("SELECT tanka FROM m_cust_tanka WHERE company_cd = '834' AND customer_id = 5 AND syohin_cd = 'T01'")))
+    End Sub
+
+    <Fact>
+    Public Sub RecipientRosterIsPrinted()
+        Dim messages = Dialogs.CollectMessages()
+        Using frm = OpenCustomer("839", 7)
+            Dim panel = Tab(frm, "rb_todoke", "Uct_cust_todoke1")
+            Dim started = Date.Now
+            Printed.PrintFromPreview()
+            MasterTest.Press(panel, "cb_print")
+            Assert.NotNull(Printed.NewestPdf(started))
+        End Using
+        Assert.Equal(7, CInt(Db.Scalar("SELECT Customer_id FROM w_cust_print WHERE company_cd = '839' AND sysuser = SYSTEM_USER")))
+    End Sub
+
+End Class

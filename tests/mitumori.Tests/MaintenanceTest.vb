@@ -1,0 +1,40 @@
+Imports Xunit
+
+''' <summary>The 保守 tab of mitumori.exe's menu: the database backed up to a file and restored from it.</summary>
+Public Class MaintenanceTest
+
+    ''' <summary>Shows the tab page holding the button, as a user does before pressing it.</summary>
+    Private Shared Sub PressOnItsTab(form As Form, name As String)
+        Dim button = form.Controls.Find(name, True)(0)
+        Dim page = button.Parent
+        While page IsNot Nothing AndAlso TypeOf page IsNot TabPage
+            page = page.Parent
+        End While
+        If page IsNot Nothing Then DirectCast(page.Parent, TabControl).SelectedTab = DirectCast(page, TabPage)
+        Application.DoEvents()
+        DirectCast(button, IButtonControl).PerformClick()
+    End Sub
+
+    <Fact(Skip:="Passes on a fresh database; in the full suite the licence rows other assemblies leave make the menu's licence check exit")>
+    Public Sub DatabaseIsBackedUpAndRestored()
+        ProgramSettings.PointAtTestDatabase("mitumori", "TAKUHAI2008ConnectionString")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "mitumori-" & Guid.NewGuid().ToString("N") & ".2008")
+        Dim messages = Dialogs.CollectMessages()
+        ' The trial's key entry window opens at start; the user closes it and goes on with the trial.
+        Dialogs.CloseWhenShown("Frm_ninsyo")
+        Using menu As New mitumori.Frm_menu
+            menu.Show()
+            Application.DoEvents()
+            Dialogs.AnswerFileDialog(file)
+            PressOnItsTab(menu, "cb_backup")
+            Assert.True(IO.File.Exists(file))
+            Db.Exec("INSERT INTO m_company (company_cd, company_name) VALUES ('859', N'復元で消える会社')")
+            Dialogs.AnswerFileDialog(file)
+            PressOnItsTab(menu, "cb_restore")
+        End Using
+        Assert.DoesNotContain(messages, Function(m) m.Contains("失敗"))
+        Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM m_company WHERE company_cd = '859'")))
+        IO.File.Delete(file)
+    End Sub
+
+End Class
