@@ -2,6 +2,7 @@ Imports Xunit
 
 ''' <summary>023_activation's trial, as Frm_Mdi runs it at the start: a new database starts the 15-day trial.</summary>
 Public Class LicenceTest
+    Implements IDisposable
 
     ' The major version the licence form itself reads (My.Application.Info), as premium2010 passes it.
     Private Const Version As String = "0"
@@ -11,6 +12,11 @@ Public Class LicenceTest
         messages = Dialogs.CollectMessages()
         Return New activation.cls_activation2().CheckUnit("", "", Version)
     End Function
+
+    ' The refused rows are not left behind: the other programs' tests start on the trial of a new database.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Db.Exec("DELETE FROM m_unit_ver2 WHERE version_info = @p0", Version)
+    End Sub
 
     <Fact>
     Public Sub ANewDatabaseStartsTheTrialAndRefusesItOnceFifteenDaysHavePassed()

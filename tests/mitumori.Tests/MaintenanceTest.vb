@@ -15,7 +15,7 @@ Public Class MaintenanceTest
         DirectCast(button, IButtonControl).PerformClick()
     End Sub
 
-    <Fact(Skip:="Passes on a fresh database; in the full suite the licence rows other assemblies leave make the menu's licence check exit")>
+    <Fact>
     Public Sub DatabaseIsBackedUpAndRestored()
         ProgramSettings.PointAtTestDatabase("mitumori", "TAKUHAI2008ConnectionString")
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "mitumori-" & Guid.NewGuid().ToString("N") & ".2008")
