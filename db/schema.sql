@@ -251,6 +251,32 @@ CREATE TABLE [dbo].[DenType] (
 )
 GO
 
+CREATE TABLE [dbo].[User_DenType] (
+	[dentype] nvarchar(3) NOT NULL,
+	[denname] nvarchar(50) NULL,
+	[hyoji_flg] nchar(1) NULL,
+	[left_margin] decimal(6, 0) NULL,
+	[top_margin] decimal(6, 0) NULL,
+	[default_printer] nvarchar(100) NULL,
+	[toroku_dt] datetime NULL,
+	[koshin_dt] datetime NULL,
+	[papersizeno] decimal(6, 0) NULL,
+	[prtname] nvarchar(100) NULL,
+	[sort_no] decimal(3, 0) NULL,
+	[prnport] nvarchar(100) NULL,
+	[company_cd] nvarchar(10) NOT NULL,
+	[denflg] nchar(1) NULL,
+	[username] varchar(255) NOT NULL,
+	[gyosya_cd] nvarchar(5) NULL,
+	[koguti_flg] nchar(1) NULL,
+	[syoki_flg] nchar(1) NULL,
+	[dentype_koguti] nvarchar(3) NULL,
+	[help_keyword] nvarchar(100) NULL,
+	[siyo_flg] nchar(1) NULL,
+	CONSTRAINT [PK_User_DenType] PRIMARY KEY ([dentype], [company_cd], [username])
+)
+GO
+
 CREATE TABLE [dbo].[INI_DenType] (
 	[dentype] nvarchar(3) NOT NULL,
 	[denname] nvarchar(50) NULL,

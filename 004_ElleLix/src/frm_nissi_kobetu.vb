@@ -49,7 +49,7 @@ Public Class frm_nissi_kobetu
         If imageurl <> "" Then
             ' Saving from the picture box, not the source file, keeps any rotation made through
             ' the context menu.
-            gazou.Image.Save(My.Application.Info.DirectoryPath & "\tempsave.jpg", Imaging.ImageFormat.Jpeg)
+            gazou.Image.Save(IO.Path.Combine(My.Application.Info.DirectoryPath, "tempsave.jpg"), Imaging.ImageFormat.Jpeg)
             imageurl = My.Application.Info.DirectoryPath & "\tempsave.jpg"
             cls_resize.ResizeImage(imageurl, My.Application.Info.DirectoryPath & "\rsize.jpg", 300, 0, "HighQualityBilinear")
             imageurl = My.Application.Info.DirectoryPath & "\rsize.jpg"

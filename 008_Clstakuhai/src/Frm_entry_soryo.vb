@@ -7,10 +7,10 @@ Public Class Frm_entry_soryo
 
     Public soryo_id As String = ""
 
-    Friend txt_name As New TextBox
-    Friend grd_ken As New DataGridView
-    Friend WithEvents cb_update As New Button
-    Friend WithEvents cb_close As New Button
+    Friend txt_name As New TextBox With {.Name = "txt_name"}
+    Friend grd_ken As New DataGridView With {.Name = "grd_ken"}
+    Friend WithEvents cb_update As New Button With {.Name = "cb_update"}
+    Friend WithEvents cb_close As New Button With {.Name = "cb_close"}
 
     Public Sub New()
         Me.Text = "送料登録"

@@ -320,8 +320,8 @@ Public Class Frm_syohin_upload
                                         FileHelper.WriteFileByteArray(dir, imagedata)
                                         ' Image.FromFile holds the file open until Dispose, so the
                                         ' image is disposed right after the JPEG copy is saved.
-                                        Dim img As Image = Image.FromFile(dir)
-                                        img.Save(dir & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                                        Dim img As Image = Image.FromFile(dir.Replace("\"c, IO.Path.DirectorySeparatorChar))
+                                        img.Save((dir & ".jpg").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
                                         img.Dispose()
                                         dir_list.Add(dir & ".jpg") 'tempに保存した画像
                                         filename_list.Add(row_id & ".JPG")

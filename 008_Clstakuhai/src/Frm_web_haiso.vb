@@ -5,9 +5,9 @@
 Public Class Frm_web_haiso
     Inherits Form
 
-    Friend grd_list As New DataGridView
-    Friend WithEvents cb_update As New Button
-    Friend WithEvents cb_close As New Button
+    Friend grd_list As New DataGridView With {.Name = "grd_list"}
+    Friend WithEvents cb_update As New Button With {.Name = "cb_update"}
+    Friend WithEvents cb_close As New Button With {.Name = "cb_close"}
     Private dt As DataTable
 
     Public Sub New()
@@ -54,6 +54,7 @@ Public Class Frm_web_haiso
 
     Private Sub cb_update_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cb_update.Click
         grd_list.EndEdit()
+        Me.BindingContext(dt).EndCurrentEdit()
         For Each r As DataRow In dt.Rows
             If r.RowState <> DataRowState.Modified Then Continue For
             If Not ParmExecute(gs_inipath, "UPDATE DenType SET web_haiso = ? WHERE dentype = ?", {"@web_haiso", "@dentype"}, {BlankCheckValue(r("web_haiso")), r("dentype").ToString}) Then

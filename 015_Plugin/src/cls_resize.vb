@@ -8,6 +8,8 @@ Public Class cls_resize
     ''' width or height 0 keeps the picture's proportions; mode names an InterpolationMode.
     ''' </summary>
     Public Shared Sub ResizeImage(ByVal src As String, ByVal dest As String, ByVal width As Integer, ByVal height As Integer, ByVal mode As String)
+        src = src.Replace("\"c, IO.Path.DirectorySeparatorChar)
+        dest = dest.Replace("\"c, IO.Path.DirectorySeparatorChar)
         Using img As Image = Image.FromFile(src)
             If width <= 0 AndAlso height <= 0 Then
                 width = img.Width

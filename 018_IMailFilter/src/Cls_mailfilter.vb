@@ -213,6 +213,8 @@ Public Class Cls_mailfilter
         buy.toroku_dt = Date.Now.ToString("yyyy/MM/dd HH:mm:ss")
         buy.koshin_dt = buy.toroku_dt
         buy.Nyukin_Status = "2"
+        ' 請求対象 (as the order screen's default): the order stays open for invoicing.
+        buy.seikyu_taisyo_flg = "1"
         buy.tyui_flg = "0"
         Dim tyumon As New Cls_Tyumon
         If tyumon.CreateTyumonHeader(buy, con, tx) = False Then

@@ -106,6 +106,7 @@ Partial Public Class Frm_entry_nyukin
 
         fps_list.RowCount = 0
         Dim X As Integer = 0
+        Dim seikyuTotal As Decimal = 0, nyukinTotal As Decimal = 0
         For Each r As DataRow In ds.Tables(0).Rows
             fps_list.RowCount = X + 1
             Dim amount As Decimal = CDec(r("nebikimae_amount")) - CDec(r("nebiki_amount"))
@@ -131,9 +132,25 @@ Partial Public Class Frm_entry_nyukin
             fps_list.Cells(X, EnumList.IntElementNo.company_name).Value = r("company_name")
             fps_list.Cells(X, 19).Value = r("nebikimae_amount")
             fps_list.Cells(X, EnumList.IntElementNo.seikyu_type).Value = r("meisai_su")
+            seikyuTotal += amount
+            If Not IsDBNull(r("nyukin_amount")) Then nyukinTotal += CDec(r("nyukin_amount"))
             X += 1
         Next
-        If X = 0 Then MessageBox.Show("該当するデータはありません。")
+        If X = 0 Then
+            MessageBox.Show("該当するデータはありません。")
+        Else
+            ' The total row after the last invoice: every loop over the invoices stops at RowCount - 2.
+            fps_list.RowCount = X + 1
+            Dim celltext As New FarPoint.Win.Spread.CellType.TextCellType()
+            fps_list.Cells(X, EnumList.IntElementNo.select_flg).CellType = celltext
+            fps_list.Cells(X, EnumList.IntElementNo.kakutei).CellType = celltext
+            fps_list.Cells(X, EnumList.IntElementNo.customer_name).Value = "合計"
+            fps_list.Cells(X, EnumList.IntElementNo.seikyu_amount).Value = seikyuTotal
+            fps_list.Cells(X, EnumList.IntElementNo.nyukin_amount).Value = nyukinTotal
+            fps_list.Rows(X).Locked = True
+            fps_list.Rows(X).BackColor = System.Drawing.Color.SkyBlue
+            fps_list.FrozenTrailingRowCount = 1
+        End If
     End Sub
 
     Private Function ue_preupdate() As Boolean

@@ -328,6 +328,7 @@ Partial Class Frm_seikyu_meisai
         Me.KeyPreview = True
         Me.Name = "Frm_seikyu_meisai"
         Me.Text = "請求書印刷"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         Me.ResumeLayout(False)
     End Sub
 End Class

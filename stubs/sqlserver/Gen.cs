@@ -144,6 +144,7 @@ partial class Session
             case QualifiedJoin j:
                 {
                     var l = From(j.FirstTableReference, scope); var r = From(j.SecondTableReference, scope);
+                    if (j.SecondTableReference is JoinTableReference) r = "(" + r + ")"; // A JOIN B JOIN C ON bc ON ab
                     var k = j.QualifiedJoinType switch { QualifiedJoinType.LeftOuter => " LEFT JOIN ", QualifiedJoinType.RightOuter => " RIGHT JOIN ", QualifiedJoinType.FullOuter => " FULL JOIN ", _ => " JOIN " };
                     return l + k + r + " ON " + Bool(j.SearchCondition);
                 }

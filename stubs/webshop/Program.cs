@@ -61,11 +61,11 @@ class Program
         string dir = Path.Combine(data, name);
         Directory.CreateDirectory(dir);
         File.WriteAllText(Path.Combine(dir, kbn + ".xml"), f["xml"] ?? "");
-        return Answer(f["xml"] ?? "", name == "updSoryo");
+        return Answer(f["xml"] ?? "", name == "updSoryo", kbn.EndsWith("del") || kbn == "delete");
     }
 
-    // Every posted record holding an id gets the shop's id back: <rec><id/><postid/></rec>, or <rec><localid/><id/><result/></rec> for shipping tables.
-    static string Answer(string xml, bool soryo)
+    // Every posted record holding an id gets the shop's id back: <rec><id/><postid/></rec>, or <rec><localid/><id/><result/></rec> for shipping tables (keyed by their localid); a delete answers "ok".
+    static string Answer(string xml, bool soryo, bool delete)
     {
         var sb = new StringBuilder("<result>");
         if (xml.Trim() != "")
@@ -73,11 +73,11 @@ class Program
             foreach (var rec in XDocument.Parse(xml).Descendants().Where(e => e.Element("id") != null))
             {
                 string id = rec.Element("id").Value;
-                string post = rec.Element("postid")?.Value;
-                if (string.IsNullOrEmpty(post) || post == "0") post = (nextId++).ToString();
+                string post = soryo ? id : rec.Element("postid")?.Value;
+                if (string.IsNullOrEmpty(post) || post == "0" || post == "none") post = (nextId++).ToString();
                 string n = rec.Name.LocalName;
-                if (soryo) sb.Append("<" + n + "><localid>" + id + "</localid><id>" + post + "</id><result>OK</result></" + n + ">");
-                else sb.Append("<" + n + "><id>" + id + "</id><postid>" + post + "</postid></" + n + ">");
+                if (soryo) sb.Append("<" + n + "><localid>" + rec.Element("localid")?.Value + "</localid><id>" + post + "</id><result>" + (delete ? "ok" : "OK") + "</result></" + n + ">");
+                else sb.Append("<" + n + "><id>" + id + "</id><postid>" + (delete ? "ok" : post) + "</postid></" + n + ">");
             }
         }
         return sb.Append("</result>").ToString();

@@ -43,7 +43,7 @@ Public Class YoteiDataTest
         Next
     End Sub
 
-    <Fact(Skip:="SQL Server stand-in: YPRI.CSV is written, but after Cls_createYpriYotei's transaction commits its Print_status row reads export_flg 0 and Den_toiawase '' (the Buy_detail trigger's reset), not export_flg 1")>
+    <Fact>
     Public Sub JapanPostShipmentFileIsWrittenAndTheRowsMarkedExported()
         Orders({"146", "10", "234567890123", Nothing, Nothing, "60"})
         Dim folder = NewFolder()
@@ -65,7 +65,8 @@ Public Class YoteiDataTest
         Dim line = IO.File.ReadAllLines(folder & "\YPRI.CSV", System.Text.Encoding.UTF8).Single()
         Assert.StartsWith("DENFD,20240612,101,", line)
         Assert.Contains(",234567890123,", line)
-        Dim status = Db.Rows("SELECT export_flg, export_yoteidt FROM Print_status WHERE company_cd = @p0", Company).Rows(0)
+        ' Buy_detail's insert trigger made a Print_status row of its own beside the one Orders wrote: read the slip's row.
+        Dim status = Db.Rows("SELECT export_flg, export_yoteidt FROM Print_status WHERE company_cd = @p0 AND Den_toiawase = '234567890123'", Company).Rows(0)
         Assert.Equal("1", status("export_flg"))
         Assert.Equal(New Date(2024, 6, 12), CDate(status("export_yoteidt")).Date)
     End Sub

@@ -190,6 +190,8 @@ Public Class MailImportTest
             Threading.Thread.Sleep(200)
         Next
         timer.ImportStop()
+        ' The shared test database keeps company 001 for the other programs' tests: the automatic import is set off again.
+        Db.Exec("UPDATE m_company SET autoimport = '0' WHERE company_cd = '001'")
         Dim denno = Db.Scalar("SELECT denno FROM MailData WHERE impflg = '1'")
         Dim dt = Db.Scalar("SELECT den_toroku_dt FROM MailData WHERE impflg = '1'")
         Assert.Equal("山田 太郎", Db.Scalar("SELECT Customer_name FROM buy WHERE denno = @p0 AND den_toroku_dt = @p1", denno, dt))

@@ -51,9 +51,9 @@ Public Class SyukeiTest
     <Fact>
     Public Sub KenbetuCountsTheOrdersOfEachPrefecture()
         Company("952")
-        If CInt(Db.Scalar("SELECT COUNT(*) FROM KEN_DATA")) = 0 Then
-            Db.Exec("INSERT INTO KEN_DATA (KEN_NAME, BUNRUI_NAME, ID, SORTNO) VALUES (N'東京都', N'関東', 13, 3), (N'大阪府', N'近畿', 27, 5)")
-        End If
+        ' Other programs' tests may have added some prefectures already.
+        Db.Exec("DELETE FROM KEN_DATA WHERE ID IN (13, 27)")
+        Db.Exec("INSERT INTO KEN_DATA (KEN_NAME, BUNRUI_NAME, ID, SORTNO, SORTNO_TAKUHAI) VALUES (N'東京都', N'関東', 13, 3, 13), (N'大阪府', N'近畿', 27, 5, 27)")
         Order("952", 1, New Date(2023, 2, 1), 2, 2000, "東京都", 1)
         Order("952", 2, New Date(2023, 2, 2), 1, 500, "東京都", 2)
         Order("952", 3, New Date(2023, 2, 3), 4, 4000, "大阪府", 3)

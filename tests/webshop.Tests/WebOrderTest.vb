@@ -77,4 +77,171 @@ Public Class WebOrderTest
         Assert.False(m.SearchKeySyohin(TakuhaiIni, "0000999999", "001"))
     End Sub
 
+    Private Shared Function Find(Of T As Control)(form As Form, name As String) As T
+        Return DirectCast(form.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Shared Function RowOf(sheet As FarPoint.Win.Spread.SheetView, col As Integer, value As String) As Integer
+        Return Enumerable.Range(0, sheet.RowCount).First(Function(r) CStr(sheet.Cells(r, col).Value) = value)
+    End Function
+
+    ''' <summary>Presses the button (or check box) of a grid cell as a user does: the cell made active, then Space.</summary>
+    Private Shared Sub PressCell(grid As FarPoint.Win.Spread.FpSpread, row As Integer, col As Integer)
+        grid.ActiveSheet.SetActiveCell(row, col)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Space)})
+    End Sub
+
+    Private Shared Function Opened(Of T As {Form, New})() As T
+        Dim frm As New T
+        frm.WindowState = FormWindowState.Maximized
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub APaymentMethodIsMappedToOneOfTheShopsPayments()
+        IO.File.WriteAllText(IO.Path.Combine(data, "getPayment.xml"), "<payments><payment><name>代金引換</name></payment><payment><name>銀行振込</name></payment></payments>")
+        Dim cd = "Y" & New Random().Next(10, 99)
+        Db.Exec("INSERT INTO Nyukin (nyukin_cd, company_cd, nyukin_name) VALUES (@p0, '001', '振込テスト')", cd)
+        Dialogs.CollectMessages()
+        Using frm = Opened(Of Cls_takuhai.Frm_web_siharai)()
+            Dim grid = Find(Of FarPoint.Win.Spread.FpSpread)(frm, "fp_list")
+            grid.ActiveSheet.SetActiveCell(RowOf(grid.ActiveSheet, 0, cd), 2)
+            grid.EditMode = True
+            DirectCast(grid.EditingControl, ComboBox).SelectedItem = "銀行振込"
+            grid.EditMode = False
+            Find(Of Button)(frm, "cb_update").PerformClick()
+        End Using
+        Assert.Equal("銀行振込", Db.Scalar("SELECT web_siharai FROM Nyukin WHERE nyukin_cd = @p0 AND company_cd = '001'", cd))
+    End Sub
+
+    <Fact>
+    Public Sub TheSlipTypesAreOfferedTheShopsDeliveries()
+        IO.File.WriteAllText(IO.Path.Combine(data, "getShipping.xml"), "<shippings><shipping><name>クール便</name></shipping><shipping><name>メール便</name></shipping></shippings>")
+        Dim dentype = Db.Scalar("SELECT MIN(dentype) FROM DenType WHERE company_cd = '001'").ToString
+        Dim messages = Dialogs.CollectMessages()
+        Using frm As New Cls_takuhai.Frm_web_haiso
+            frm.Show()
+            Dim grid = Find(Of DataGridView)(frm, "grd_list")
+            Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("dentype").Value.ToString = dentype)
+            Assert.Equal({"", "クール便", "メール便"}, DirectCast(grid.Columns("web_haiso"), DataGridViewComboBoxColumn).Items.Cast(Of String).Take(3))
+            row.Cells("web_haiso").Value = "メール便"
+            Find(Of Button)(frm, "cb_update").PerformClick()
+        End Using
+        Assert.Equal({"保存しました。"}, messages)
+    End Sub
+
+    <Fact>
+    Public Sub AShippingTableIsEnteredAndUploadedWithItsPrefectureFees()
+        If CInt(Db.Scalar("SELECT COUNT(*) FROM KEN_DATA WHERE ID = 13")) = 0 Then Db.Exec("INSERT INTO KEN_DATA (KEN_NAME, BUNRUI_NAME, ID, SORTNO_TAKUHAI) VALUES (N'東京都', N'関東', 13, 13)")
+        Dim name = "送料" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dialogs.CollectMessages()
+        Using frm = Opened(Of Cls_takuhai.Frm_web_soryo)()
+            Dialogs.OnNextDialog(Sub(entry)
+                                     Find(Of TextBox)(entry, "txt_name").Text = name
+                                     Dim ken = Find(Of DataGridView)(entry, "grd_ken")
+                                     ken.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("ID").Value) = 13).Cells("web_soryo").Value = 800
+                                     Find(Of Button)(entry, "cb_update").PerformClick()
+                                 End Sub)
+            Find(Of Button)(frm, "cb_new").PerformClick()
+            Dim id = Db.Scalar("SELECT web_soryo_id FROM web_soryo_h WHERE web_soryo_name = @p0", name).ToString
+            Assert.Equal(800D, CDec(Db.Scalar("SELECT web_soryo FROM web_soryo_d WHERE web_soryo_id = @p0 AND ken_id = 13", id)))
+            Dim grid = Find(Of FarPoint.Win.Spread.FpSpread)(frm, "fp_list")
+            PressCell(grid, RowOf(grid.ActiveSheet, 3, id), 1)
+            Find(Of Button)(frm, "cb_update").PerformClick()
+            Dim sent = IO.File.ReadAllText(IO.Path.Combine(data, "updSoryo", "update.xml"))
+            Assert.Contains(name, sent)
+            Assert.Contains("<pref_name>東京都</pref_name><value>800</value>", sent)
+            Dim h = Db.Rows("SELECT public_flg, web_key, mod_flg FROM web_soryo_h WHERE web_soryo_id = @p0", id).Rows(0)
+            Assert.Equal("1", h("public_flg").ToString)
+            Assert.NotEqual("", h("web_key").ToString)
+            Assert.Equal("0", h("mod_flg").ToString)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AProductIsPublishedWithItsImageAndTheShopsPostIdKept()
+        Dim cd = New Random().Next(100000, 999999).ToString
+        Dim png As New IO.MemoryStream
+        Using bmp As New Bitmap(8, 8)
+            bmp.Save(png, Imaging.ImageFormat.Png)
+        End Using
+        Db.Exec("IF NOT EXISTS (SELECT * FROM web_soryo_h WHERE web_soryo_id = '050') INSERT INTO web_soryo_h (web_soryo_id, web_soryo_name, web_key, public_flg) VALUES ('050', N'全国一律', '7', '1')")
+        Db.Exec("INSERT INTO m_syohin (syohin_cd, company_cd, syohin_name, tanka, kiji, kiji_memo_html, gazou, web_soryo_id) VALUES (@p0, '001', N'ラ・フランス', 2500, N'完熟', N'<p>甘い</p>', @p1, '050')", cd, ElleLix.CompressWrapper.CompressBytes(png.ToArray, ElleLix.eCompressMethod.Gzip))
+        Dialogs.CollectMessages()
+        Using frm = Opened(Of Cls_takuhai.Frm_syohin_upload)()
+            Dim grid = Find(Of FarPoint.Win.Spread.FpSpread)(frm, "fp_list")
+            PressCell(grid, RowOf(grid.ActiveSheet, 1, cd), 0)
+            Find(Of Button)(frm, "cb_update").PerformClick()
+        End Using
+        Dim code = cd.PadLeft(10, "0"c)
+        Dim sent = IO.File.ReadAllText(IO.Path.Combine(data, "updSyohin", "syohin.xml"))
+        Assert.Contains("<id>" & code & "</id>", sent)
+        Assert.Contains("ラ・フランス", sent)
+        Assert.Contains("<soryo>7</soryo>", sent)
+        Assert.True(IO.File.Exists(IO.Path.Combine(data, "updSyohin", "images", code & ".JPG")))
+        Dim r = Db.Rows("SELECT public_flg, postid FROM m_syohin WHERE syohin_cd = @p0 AND company_cd = '001'", cd).Rows(0)
+        Assert.Equal("1", r("public_flg").ToString)
+        Assert.False(IsDBNull(r("postid")))
+    End Sub
+
+    <Fact>
+    Public Sub ADiaryEntryWithAPictureIsSavedAndFoundBySearch()
+        ' premium2010 (Frm_Mdi) keeps the diary in its own database: portal.ini webtakuhai=1.
+        Plugin.cmnModule.SetIniFile(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "portal.ini"), "portal", "webtakuhai", "1")
+        ElleLix.Cls_SetGsIni.SetGsini()
+        Dim day = New Date(2030, 1, 1).AddDays(New Random().Next(3000))
+        Dim title = "収穫" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim picture = IO.Path.Combine(IO.Path.GetTempPath(), title & ".png")
+        Using bmp As New Bitmap(40, 30)
+            bmp.Save(picture, Imaging.ImageFormat.Png)
+        End Using
+        Dialogs.CollectMessages()
+        Using frm As New ElleLix.frm_nissi_kobetu With {.query_date = day}
+            frm.Show()
+            Dialogs.AnswerFileDialog(picture)
+            Find(Of Button)(frm, "cb_ref").PerformClick()
+            Find(Of ComboBox)(frm, "cmb_tenki").Text = "晴れ"
+            Find(Of TextBox)(frm, "txt_kiji").Text = title
+            Find(Of Button)(frm, "cb_save").PerformClick()
+        End Using
+        Dim row = Db.Rows("SELECT Tenki, gazou FROM Nisshi WHERE Kiji = @p0", title).Rows
+        Assert.Equal(1, row.Count)
+        Assert.Equal("晴れ", row(0)("Tenki"))
+        Assert.False(IsDBNull(row(0)("gazou")))
+
+        Using frm As New ElleLix.frm_nissi_kobetu With {.query_date = Date.Today}
+            frm.Show()
+            Dialogs.OnNextDialog(Sub(search)
+                                     Find(Of DateTimePicker)(search, "dt_s").Value = day.AddDays(-1)
+                                     Find(Of DateTimePicker)(search, "dt_e").Value = day.AddDays(1)
+                                     Find(Of TextBox)(search, "txt_search").Text = title
+                                     Find(Of Button)(search, "cb_search").PerformClick()
+                                     Dim list = Find(Of DataGridView)(search, "dg_result")
+                                     list.Rows(0).Selected = True
+                                     Find(Of Button)(search, "cb_select").PerformClick()
+                                 End Sub)
+            Find(Of Button)(frm, "Button2").PerformClick()
+            Assert.Equal(day, Find(Of DateTimePicker)(frm, "dtp_mydate").Value.Date)
+            Assert.Equal(title, Find(Of TextBox)(frm, "txt_kiji").Text)
+            Assert.NotNull(Find(Of PictureBox)(frm, "gazou").ImageLocation)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AShippingTableAProductUsesIsNotDeletedFromTheShop()
+        Db.Exec("IF NOT EXISTS (SELECT * FROM web_soryo_h WHERE web_soryo_id = '051') INSERT INTO web_soryo_h (web_soryo_id, web_soryo_name, web_key, public_flg) VALUES ('051', N'北海道別', '8', '1')")
+        Db.Exec("INSERT INTO m_syohin (syohin_cd, company_cd, syohin_name, web_soryo_id) VALUES (@p0, '001', N'メロン', '051')", New Random().Next(100000, 999999).ToString)
+        Dim messages = Dialogs.CollectMessages()
+        Using frm = Opened(Of Cls_takuhai.Frm_web_soryo)()
+            Dim grid = Find(Of FarPoint.Win.Spread.FpSpread)(frm, "fp_list")
+            grid.ActiveSheet.SetActiveCell(RowOf(grid.ActiveSheet, 3, "051"), 2)
+            Find(Of Button)(frm, "cb_delete").PerformClick()
+        End Using
+        Assert.Contains(messages, Function(m) m.StartsWith("商品公開で使用されているため、削除できません。"))
+        Assert.Equal("8", Db.Scalar("SELECT web_key FROM web_soryo_h WHERE web_soryo_id = '051'").ToString)
+        Assert.False(IO.Directory.Exists(IO.Path.Combine(data, "updSoryo")))
+    End Sub
+
 End Class
