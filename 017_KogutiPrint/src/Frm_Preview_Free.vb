@@ -230,6 +230,8 @@ Public Class Frm_Preview_Free
 
             obj.pagePreViewFlg = True
             Me.PrintPreviewControl1.InvalidatePreview()
+            ' The preview leaves its own controller on the document under Mono: print through the standard one.
+            PrintPreviewControl1.Document.PrintController = New System.Drawing.Printing.StandardPrintController
             PrintPreviewControl1.Document.Print()
 
             Dim ls_log As String = ""

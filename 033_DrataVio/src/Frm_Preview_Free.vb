@@ -620,6 +620,8 @@ Public Class Frm_Preview_Free
         obj.pagePreViewFlg = True
         PrintPreviewControl1.InvalidatePreview()
         ' Print returns after all pages are sent, so the form closes only after that.
+        ' The preview leaves its own controller on the document under Mono: print through the standard one.
+        PrintPreviewControl1.Document.PrintController = New System.Drawing.Printing.StandardPrintController
         PrintPreviewControl1.Document.Print()
 
         Me.Close()

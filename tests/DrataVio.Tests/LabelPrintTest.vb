@@ -63,4 +63,30 @@ Public Class LabelPrintTest
         Assert.Equal("234567890123", Db.Scalar("SELECT Den_toiawase FROM Print_status WHERE Denno = 9102"))
     End Sub
 
+    <Fact>
+    Public Sub PreviewedLabelsArePrintedFromThePreview()
+        QueueOrder(9113, "144", "345678901234", "PREVIEW TARO")
+        Dim messages = Dialogs.CollectMessages()
+        Dim started = Date.Now.AddSeconds(-1)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim pre = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.GetType().Name = "Frm_Preview_Free" AndAlso x.Visible)
+                               If pre Is Nothing Then Return
+                               t.Stop()
+                               For i = 1 To 20
+                                   Application.DoEvents()
+                                   Threading.Thread.Sleep(50)
+                               Next
+                               DirectCast(pre.Controls.Find("cb_print", True)(0), Button).PerformClick()
+                           End Sub
+        t.Start()
+
+        Using start As New DrataVio.StartModule
+            start.start("144", Global001(), False, True)
+        End Using
+
+        Assert.Empty(messages)
+        Assert.NotNull(Printed.PdfWith(started, "3456-78"))
+    End Sub
+
 End Class

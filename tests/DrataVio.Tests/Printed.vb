@@ -15,6 +15,19 @@ Public Module Printed
         Return Nothing
     End Function
 
+    ''' <summary>The newest PDF since a moment that holds the text (other programs may print to the same folder meanwhile).</summary>
+    Public Function PdfWith(started As Date, expected As String) As String
+        Dim dirs = {IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "/var/spool/cups-pdf/ANONYMOUS"}
+        For i = 1 To 60
+            Dim found = dirs.Where(AddressOf IO.Directory.Exists).SelectMany(Function(d) IO.Directory.GetFiles(d, "*.pdf")).
+                Where(Function(f) IO.File.GetLastWriteTime(f) >= started).OrderByDescending(Function(f) IO.File.GetLastWriteTime(f)).
+                FirstOrDefault(Function(f) Text(f).Contains(expected))
+            If found IsNot Nothing Then Return found
+            Threading.Thread.Sleep(500)
+        Next
+        Return Nothing
+    End Function
+
     Public Function PageCount(pdf As String) As Integer
         Dim reader As New iTextSharp.text.pdf.PdfReader(pdf)
         Dim n = reader.NumberOfPages

@@ -165,8 +165,12 @@ Public Class SeasonJobsTest
             Press(form, "cb_print")
         End Using
         Assert.Empty(messages)
-        Dim pdf = Printed.PdfSince(started)
+        Dim pdf = Printed.PdfWith(started, "SATO")
         Assert.NotNull(pdf)
+        Dim text = Printed.Text(pdf)
+        Assert.Contains("100-0001", text)
+        Assert.Contains("SATO", text)
+        Assert.Contains("KATO", text)
         Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM m_print_taisyo WHERE company_cd = 'S14'")))
     End Sub
 
@@ -202,6 +206,183 @@ Public Class SeasonJobsTest
         Threading.Thread.Sleep(300)
         Application.DoEvents()
         Assert.Equal({"対象データがありません。"}, messages)
+    End Sub
+
+    <Fact>
+    Public Sub CsvOutputHoldsEveryListedCustomerTickedOrNot()
+        Company("S17", "998", "SATO", "KATO")
+        Dim file = IO.Path.Combine(Environment.CurrentDirectory, "お客様データ")
+        IO.File.Delete(file)
+        Dim messages = Dialogs.CollectMessages()
+        Using form = Open("S17", season.EnumMenuKbn.cu, "お客様名簿印刷")
+            Press(form, "cb_off")
+            Assert.Equal("CSVデータ出力", Find(Of Button)(form, "cb_export").Text)
+            Press(form, "cb_export")
+        End Using
+        Assert.Empty(messages)
+        Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+            Dim ws = pkg.Workbook.Worksheets(1)
+            Assert.Equal("お客様名", ws.Cells(1, 1).Text)
+            Assert.Equal({"KATO", "SATO"}, {ws.Cells(2, 1).Text, ws.Cells(3, 1).Text}.OrderBy(Function(x) x).ToArray())
+            Assert.Equal("", ws.Cells(4, 1).Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeliverySlipsArePrintedForTheTickedAddresses()
+        Company("S18", "52", "SATO", "KATO")
+        Dim messages = Dialogs.CollectMessages()
+        Dim started = Date.Now.AddSeconds(-1)
+        Dim form As New season.Frm_todoke_print
+        form.SetValue(New cls.Cls_GlovalValiable With {.gs_company = "S18", .gs_inidenpyo = "52", .gs_inidenpyoName = "TYPE52"})
+        form.Show()
+        Application.DoEvents()
+        Dim sheet = Find(Of FpSpread)(form, "fp_list").ActiveSheet
+        Assert.Equal(2, sheet.RowCount)
+        sheet.Cells(1, 0).Value = True
+        sheet.Cells(1, 2).Value = "APPLE"
+        WhenShown("frm_todoke_PrintJoken", Sub(con) Press(con, "btn_next"))
+        Press(form, "cb_print")
+        form.Close()
+        Assert.Empty(messages)
+        Assert.NotNull(Printed.PdfWith(started, "100-0002"))
+    End Sub
+
+    <Fact>
+    Public Sub FamilyModeListsHouseholdHeadsAndPrintsTheHouseholdsAddressesOnOneForm()
+        ' SATO heads a household with HANAKO; HANAKO sends to MAEDA; KATO is on his own.
+        Company("S19", "998", "SATO", "HANAKO", "KATO", "MAEDA")
+        Db.Exec("DELETE FROM Combination WHERE company_cd = 'S19'")
+        Db.Exec("UPDATE Customer SET setai_cd = 1 WHERE company_cd = 'S19' AND Customer_id IN (1, 2)")
+        Db.Exec("UPDATE Customer SET receive_flg = '1' WHERE company_cd = 'S19' AND Customer_id <> 4")
+        Db.Exec("INSERT INTO Combination (Irainin_id, Todoke_id, company_cd) VALUES (1, 1, 'S19'), (2, 4, 'S19'), (3, 3, 'S19')")
+        Dim messages = Dialogs.CollectMessages()
+        Dim started = Date.Now.AddSeconds(-1)
+        Using form = Open("S19", season.EnumMenuKbn.ch, "注文書一括印刷")
+            WhenShown("Frm_siborikomi", Sub(dlg)
+                                            Find(Of CheckBox)(dlg, "chk_family").Checked = True
+                                            Press(dlg, "cb_search")
+                                        End Sub)
+            Press(form, "cb_search")
+            Dim sheet = Find(Of FpSpread)(form, "fp_list").ActiveSheet
+            Assert.Equal({"KATO", "SATO"}, Enumerable.Range(0, sheet.RowCount).Select(Function(r) sheet.Cells(r, 5).Text).OrderBy(Function(x) x).ToArray())
+            Press(form, "cb_on")
+            WhenShown("Frm_con_tyumonsyo2", Sub(con) Press(con, "cb_ok"))
+            PrintFromPreview("Frm_Preview")
+            Press(form, "cb_print")
+        End Using
+        Assert.Empty(messages)
+        Assert.Equal({"1:1", "1:4", "3:3"}, Db.Rows("SELECT irai_cd, todoke_cd FROM w_tyumon WHERE company_cd = 'S19' AND sysuser = SYSTEM_USER ORDER BY irai_cd, todoke_cd").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ":" & CInt(r(1))).ToArray())
+        Assert.NotNull(Printed.PdfWith(started, "HANAKO"))
+    End Sub
+
+    <Fact>
+    Public Sub FreeLayoutPostcardsAreFilledFromTheChosenWorkbook()
+        Company("S20", "52", "SATO", "KATO")
+        Dim layout = IO.Path.Combine(IO.Path.GetTempPath(), "hagaki-s20.xlsx")
+        Using pkg As New OfficeOpenXml.ExcelPackage()
+            Dim ws = pkg.Workbook.Worksheets.Add("レイアウト")
+            ws.Cells("A1").Value = "**依頼主郵便番号"
+            ws.Cells("A2").Value = "**依頼主氏名"
+            pkg.SaveAs(New IO.FileInfo(layout))
+        End Using
+        Dim messages = Dialogs.CollectMessages()
+        Dim started = Date.Now.AddSeconds(-1)
+        Using form = Open("S20", season.EnumMenuKbn.ss, "はがき・ラベル印刷")
+            Dim combo = Find(Of ComboBox)(form, "cbo_dentype")
+            combo.SelectedIndex = combo.Items.IndexOf("はがき・封筒(フリーレイアウト)")
+            WhenShown("Frm_con_hagakiFree", Sub(con)
+                                                Find(Of TextBox)(con, "txt_filename").Text = layout
+                                                Press(con, "cb_ok")
+                                            End Sub)
+            WhenShown("FrmExcelPreview", Sub(pre)
+                                             Dialogs.OnNextDialog(Sub(prn) prn.AcceptButton.PerformClick())
+                                             Press(pre, "cb_print")
+                                             pre.Close()
+                                         End Sub)
+            Press(form, "cb_print")
+        End Using
+        Assert.Empty(messages)
+        Dim pdf = Printed.PdfWith(started, "SATO")
+        Assert.NotNull(pdf)
+        Dim text = Printed.Text(pdf)
+        Assert.Contains("100-000", text)
+        Assert.Contains("SATO", text)
+        Assert.Contains("KATO", text)
+    End Sub
+
+    <Fact>
+    Public Sub SinglePrintListsTheTickedCustomersOnlyForOrderForms()
+        Company("S21", "998", "SATO", "KATO")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = Open("S21", season.EnumMenuKbn.ch, "注文書一括印刷")
+            Dim sheet = Find(Of FpSpread)(form, "fp_list").ActiveSheet
+            sheet.Cells(0, 3).Value = False
+            Dim listed As String() = Nothing
+            WhenShown("Frm_kobetu_print", Sub(dlg)
+                                              Dim grid = Find(Of DataGridView)(dlg, "dg_list")
+                                              listed = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Customer_name").Value)).ToArray()
+                                              Press(dlg, "cb_close")
+                                          End Sub)
+            Press(form, "cb_kobetu_print")
+            Assert.Equal({sheet.Cells(1, 5).Text}, listed)
+
+            Dim combo = Find(Of ComboBox)(form, "cbo_dentype")
+            combo.SelectedIndex = combo.Items.IndexOf("注文書縦(窓あき封筒-7明細)")
+            Press(form, "cb_on")
+            Press(form, "cb_kobetu_print")
+        End Using
+        Threading.Thread.Sleep(300)
+        Application.DoEvents()
+        Assert.Equal({"選択された印刷種類は個別印刷は行えません。"}, messages)
+    End Sub
+
+    <Fact>
+    Public Sub FreeLayoutOrderFormsAreFilledFromTheChosenWorkbook()
+        Company("S22", "998", "SATO", "KATO")
+        Db.Exec("DELETE FROM Combination WHERE company_cd = 'S22'")
+        Db.Exec("INSERT INTO Combination (Irainin_id, Todoke_id, company_cd) VALUES (1, 1, 'S22'), (2, 2, 'S22')")
+        Dim layout = IO.Path.Combine(IO.Path.GetTempPath(), "tyumon-s22.xlsx")
+        Using pkg As New OfficeOpenXml.ExcelPackage()
+            For Each name In {"1ページ目", "2ページ目以降"}
+                Dim ws = pkg.Workbook.Worksheets.Add(name)
+                ws.Cells("A1").Value = "**依頼主氏名"
+                ws.Cells("A2").Value = "**届け先氏名"
+                ws.Cells("A3").Value = "**依頼主郵便番号"
+            Next
+            pkg.SaveAs(New IO.FileInfo(layout))
+        End Using
+        Dim messages = Dialogs.CollectMessages()
+        Dim started = Date.Now.AddSeconds(-1)
+        Using form = Open("S22", season.EnumMenuKbn.ch, "注文書一括印刷")
+            Dim combo = Find(Of ComboBox)(form, "cbo_dentype")
+            combo.SelectedIndex = combo.Items.IndexOf("注文書(フリーレイアウト)")
+            Press(form, "cb_on")
+            ' One header row, detail rows from row 2, 5 a page, one footer row.
+            WhenShown("Frm_con_tyumonsyo2Free", Sub(con)
+                                                    For Each field In {"txt_filename:" & layout, "txt_OneRow:5", "txt_twoRow:5", "txt_OneSRow:2", "txt_twoSrow:2", "txt_RowSu:1", "txt_footer:1"}
+                                                        Dim parts = field.Split({":"c}, 2)
+                                                        Find(Of Control)(con, parts(0)).Text = parts(1)
+                                                    Next
+                                                    Press(con, "cb_ok")
+                                                End Sub)
+            ' The preview builds its pages in its Load (pumping messages meanwhile): print once its viewer holds them.
+            Dim ready As New Timer With {.Interval = 200}
+            AddHandler ready.Tick, Sub()
+                                       Dim pre = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.GetType().Name = "FrmExcelPreview")
+                                       If pre Is Nothing OrElse CObj(Find(Of Control)(pre, "ViewerControl1")).Document Is Nothing Then Return
+                                       ready.Stop()
+                                       Dialogs.OnNextDialog(Sub(prn) prn.AcceptButton.PerformClick())
+                                       Press(pre, "cb_print")
+                                       pre.Close()
+                                   End Sub
+            ready.Start()
+            Press(form, "cb_print")
+        End Using
+        Assert.Equal({"表示するまでに時間がかかります。よろしいですか？"}, messages)
+        Dim pdf = Printed.PdfWith(started, "SATO")
+        Assert.NotNull(pdf)
+        Assert.Contains("KATO", Printed.Text(pdf))
     End Sub
 
 End Class
