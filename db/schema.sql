@@ -366,7 +366,11 @@ GO
 CREATE TABLE [dbo].[m_hanpukai] (
 	[Customer_id] numeric(7, 0) NULL,
 	[meibo_id] numeric(18, 0) NULL,
-	[company_cd] nvarchar(10) NULL
+	[company_cd] nvarchar(10) NULL,
+	[nyukai_dt] datetime NULL,
+	[taikai_dt] datetime NULL,
+	[create_flg] nchar(1) NULL,
+	[sort_no] numeric(18, 0) NULL
 )
 GO
 

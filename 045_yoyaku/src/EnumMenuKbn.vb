@@ -7,4 +7,6 @@ Public Enum EnumMenuKbn
     Toriatukai = 2
     CustMeibo = 3
     SyohinMeibo = 4
+    [DEFAULT] = 5
+    others = 6
 End Enum

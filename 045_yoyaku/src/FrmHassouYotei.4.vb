@@ -36,6 +36,7 @@ Partial Public Class FrmHassouYotei
 
             ' SQLコマンドのSQL文字列を設定する
             cmd.CommandText = sql
+            SetParms(cmd)
 
             fps_list.ActiveRowIndex = 0
             fps_list.ActiveColumnIndex = 0

@@ -527,7 +527,80 @@ Partial Public Class FrmReservation
                     w = w.AddDays(7 * su)
                 Loop
         End Select
+
+        '祝日期間中の送付 不可: no dates inside the period of 祝日期間設定
+        If rb_goldenweek_off.Checked Then
+            Dim ds As New DataSet
+            If Not MySqlSelectParm("SELECT golden_week_s, golden_week_e FROM m_user_option WHERE company_cd = ? and id = '1' and golden_week_s is not null and golden_week_e is not null",
+                                   {"@company_cd"}, {ClsGloval.gs_company}, ds, True) Then Return False
+            For Each dr As DataRow In ds.Tables(0).Rows
+                dates.RemoveAll(Function(d) d >= CDate(dr("golden_week_s")).Date AndAlso d <= CDate(dr("golden_week_e")).Date)
+            Next
+        End If
         Return True
     End Function
+
+    Private Sub cb_color_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cb_color.Click
+        Dim dialog As New ColorDialog
+        If dialog.ShowDialog() = DialogResult.OK Then
+            cb_color.BackColor = dialog.Color
+            is_color = ColorTranslator.ToHtml(dialog.Color)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' 定期商品: a cleared product counts 0; the total quantity follows.
+    ''' </summary>
+    Private Sub PeriodSyohinChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmb_period_syohins.SelectedIndexChanged, cmb_period_syohins2.SelectedIndexChanged, cmb_period_syohins3.SelectedIndexChanged
+        Dim cmbs As ComboBox() = {cmb_period_syohins, cmb_period_syohins2, cmb_period_syohins3}
+        Dim sus As TextBox() = {txb_period_syohin_su, txb_period_syohin_su2, txb_period_syohin_su3}
+        Dim ll_sum As Long = 0
+        For i As Integer = 0 To 2
+            If cmbs(i).SelectedIndex <= 0 Then
+                sus(i).Text = "0"
+            ElseIf sender Is cmbs(i) AndAlso NumText(sus(i).Text) = 0 Then
+                sus(i).Text = "1"
+            End If
+            ll_sum += NumText(sus(i).Text)
+        Next
+        txb_period_syohin_su_sum.Text = ll_sum.ToString
+    End Sub
+
+    Private Sub rb_spot_haitatsu_kibo_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rb_spot_haitatsu_kibo_on.CheckedChanged, rb_spot_haitatsu_kibo_off.CheckedChanged
+        dtp_spot_haitatsu_kibo.Enabled = rb_spot_haitatsu_kibo_on.Checked
+    End Sub
+
+    '依頼主・請求先・届け先の検索
+    Private Sub b_irai_Click(ByVal sender As Object, ByVal e As EventArgs) Handles b_irai.Click, b_seikyu.Click, b_todoke.Click
+        Dim frm As New PremiumCmnForm.FrmLookupCust
+        frm.SetValue(ClsGloval)
+        frm.ii_custkbn = If(sender Is b_todoke, PremiumCmnForm.EnumSearchType.IraiTodokeSearch, PremiumCmnForm.EnumSearchType.IraiDefSearch)
+        AddHandler frm.Select_Customer, Sub(id As String, name As String, add1 As String)
+                                            Dim cust As New StrCustomer With {.Customer_id = CLng(id), .Customer_name = name, .Customer_add1 = add1}
+                                            Dim list As New List(Of StrCustomer)({cust})
+                                            If sender Is b_irai Then
+                                                AddcustomerIrai(list)
+                                            ElseIf sender Is b_seikyu Then
+                                                Addcustomer_Seikyu(list)
+                                            Else
+                                                AddcustomerTodoke(list)
+                                            End If
+                                        End Sub
+        frm.ShowDialog()
+        frm.Dispose()
+    End Sub
+
+    '依頼主・請求先・届け先の登録・修正 (▼ の新規・修正と同じ)
+    Private Sub cb_irai_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cb_irai.Click
+        If lbl_irai_id.Text.Trim = "" Then 新規ToolStripMenuItem.PerformClick() Else 修正ToolStripMenuItem.PerformClick()
+    End Sub
+
+    Private Sub cb_seikyu_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cb_seikyu.Click
+        If lbl_seikyu_id.Text.Trim = "" Then ToolStripMenuItem1.PerformClick() Else ToolStripMenuItem2.PerformClick()
+    End Sub
+
+    Private Sub cb_todoke_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cb_todoke.Click
+        If lbl_todoke_id.Text.Trim = "" Then ToolStripMenuItem3.PerformClick() Else ToolStripMenuItem4.PerformClick()
+    End Sub
 
 End Class

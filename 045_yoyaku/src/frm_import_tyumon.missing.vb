@@ -101,4 +101,32 @@ Partial Public Class frm_import_tyumon
         Return True
     End Function
 
+    Private Sub frm_import_tyumon_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        InitialSetUP()
+    End Sub
+
+    ''' <summary>
+    ''' A customer code typed as the fixed value (rows 0, 9, 12) fills the rows of that customer.
+    ''' </summary>
+    Private Sub fps_import_EditModeOff(ByVal sender As Object, ByVal e As EventArgs) Handles fps_import.EditModeOff
+        Dim row As Integer = fps_import_Sheet1.ActiveRowIndex
+        If fps_import_Sheet1.ActiveColumnIndex <> 2 OrElse Not (row = 0 OrElse row = 9 OrElse row = 12) Then Exit Sub
+        Dim no As String = BlankCheckValue(fps_import_Sheet1.Cells(row, 2).Value, TypeS.TypeString).ToString.Trim
+        If no = maeval OrElse no = "" OrElse Not IsNumeric(no) Then Exit Sub
+        If Not ue_check_cust(no, row) Then
+            MessageBox.Show("該当するお客様が見つかりません。")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A product chosen as the fixed value (rows 21, 26, 31) brings its name and unit price.
+    ''' </summary>
+    Private Sub fps_import_ComboSelChange(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles fps_import.ComboSelChange
+        If e.Column <> 2 OrElse Not (e.Row = 21 OrElse e.Row = 26 OrElse e.Row = 31) Then Exit Sub
+        Dim idx As Integer = SyohinList.IndexOf(BlankCheckValue(fps_import_Sheet1.Cells(e.Row, 2).Value, TypeS.TypeString).ToString)
+        If idx <= 0 Then Exit Sub
+        fps_import_Sheet1.Cells(e.Row + 1, 2).Value = SyohinNameList(idx)
+        fps_import_Sheet1.Cells(e.Row + 2, 2).Value = SyohinTanka(idx).ToString
+    End Sub
+
 End Class
