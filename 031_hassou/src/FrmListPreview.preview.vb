@@ -35,7 +35,7 @@ Partial Public Class FrmListPreview
                 ta.Fill(dsh.NohinMeisai, denno, dt, ClsGloval.gs_company)
                 rpt = New ReportClass
                 rpt.SetDataSource(CType(dsh.NohinMeisai, DataTable))
-            Case "YoteiList", "HassouCheckList"
+            Case "YoteiList", "HassouCheckList", "HassouTyuiList"
                 Dim ls_sql As String = "SELECT Buy.Denno, Buy.den_toroku_dt, Buy.Customer_name irai_name, Buy_detail.sort_no, Buy_detail.Customer_name todoke_name, " &
                     "Buy_detail.syohin_name1, Buy_detail.Syohin_su1, Buy_detail.syohin_name2, Buy_detail.Syohin_su2, Buy_detail.syohin_name3, Buy_detail.Syohin_su3, " &
                     "Buy_detail.haitatsu_kibo_dt, Buy_detail.hasou_dt FROM Buy, Buy_detail WHERE Buy.Denno = Buy_detail.Denno AND Buy.den_toroku_dt = Buy_detail.den_toroku_dt " &
@@ -44,6 +44,7 @@ Partial Public Class FrmListPreview
                 ls_sql &= "AND " & datecol & " BETWEEN ? AND ? "
                 If rb_hassou.Checked Then ls_sql &= "AND Buy_detail.hasou_dt IS NOT NULL "
                 If rb_mihassou.Checked Then ls_sql &= "AND Buy_detail.hasou_dt IS NULL "
+                If list_name = "HassouTyuiList" Then ls_sql &= "AND Buy.tyui_flg = '1' "
                 ls_sql &= "ORDER BY Buy.den_toroku_dt, Buy.Denno, Buy_detail.sort_no"
                 Dim table As New DataTable
                 Dim cn As New OleDb.OleDbConnection
@@ -59,6 +60,22 @@ Partial Public Class FrmListPreview
                 cn.Close()
                 rpt = New ReportClass
                 rpt.SetDataSource(table)
+            Case "IraiList"
+                Dim ls_sql As String = "SELECT Customer.Customer_id, Customer.Customer_name, Customer.Customer_tel, Customer.Customer_keitai, Customer.Customer_zip, " &
+                    "Customer.Customer_add1, Customer.Customer_add2, Customer.Customer_add3, m_company.company_name, Customer.Customer_name2 " &
+                    "FROM Customer LEFT OUTER JOIN m_company ON m_company.company_cd = Customer.company_cd " &
+                    "WHERE Customer.company_cd = ? AND Customer.non_search_flg = '0' AND Customer.send_flg = '1' ORDER BY Customer.Customer_kana, Customer.Customer_id"
+                Dim cn As New OleDb.OleDbConnection
+                If cmn.modMSSSql.MSSSqlConnect(cn, True) = False Then Exit Sub
+                Using cm As New OleDb.OleDbCommand(ls_sql, cn)
+                    cm.Parameters.AddWithValue("?", ClsGloval.gs_company)
+                    Using da As New OleDb.OleDbDataAdapter(cm)
+                        da.Fill(dsh.IraiList)
+                    End Using
+                End Using
+                cn.Close()
+                rpt = New ReportClass
+                rpt.SetDataSource(CType(dsh.IraiList, DataTable))
             Case "UketukeList"
                 rpt = New rpt_UketukeList
                 rpt.SetDataSource(ds.Tables(0))

@@ -719,7 +719,7 @@ Public Class Frm_irai
 
     End Sub
 
-    Private Sub OpenTodoke()
+    Protected Overridable Sub OpenTodoke()
         Dim rownum As Integer
         Dim iraiId As String
         Dim iraiName As String

@@ -58,6 +58,8 @@ Public Class Frm_toiawase_list
         ElseIf is_querykbn = "uke" Then
             ls_sql &= " and ( Print_status.Denno = '" & il_denno.ToString & "' )"
             ls_sql &= " and ( Print_status.den_toroku_dt = '" & idt_uke.ToString("yyyy/MM/dd") & "' )"
+        ElseIf is_querykbn = "irai" Then
+            ls_sql &= " and ( Buy.Customer_id = " & il_irai.ToString & " )"
         End If
         Dim ds As New DataSet
         Dim k As Integer = 0
@@ -110,5 +112,6 @@ Public Class Frm_toiawase_list
     End Sub
     Public is_querykbn As String = "toi"
     Public is_toiawase As String = ""
+    Public il_irai As Long
     Public ib_rt As Boolean = False
 End Class

@@ -270,12 +270,23 @@ Partial Public Class frm_toiawase_set
         End If
     End Sub
 
-    Private Sub cb_close_Click(sender As Object, e As EventArgs)
+    Private Sub frm_toiawase_set_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ColumnConditionSave()
+    End Sub
+
+    Private Sub frm_toiawase_set_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.S AndAlso e.Modifiers = Keys.Control Then
+            cb_save.Focus()
+            ue_update()
+        End If
+    End Sub
+
+    Private Sub cb_close_Click(sender As Object, e As EventArgs) Handles cb_close.Click
         Me.Close()
     End Sub
 
     '保存ボタンを押すと 依頼　２　届け日　３　請求　４　商品　５　処分　カラムで保存
-    Private Sub cb_save_Click(sender As Object, e As EventArgs)
+    Private Sub cb_save_Click(sender As Object, e As EventArgs) Handles cb_save.Click
 
 
         Call ue_update()

@@ -511,7 +511,7 @@ Partial Public Class frm_toiawase_set
     ''' Month mode enables the year and month boxes and disables the date-range pickers; rb_dt2 does
     ''' the reverse. ue_query reads only the enabled set.
     ''' </summary>
-    Private Sub rb_dt1_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub rb_dt1_CheckedChanged(sender As Object, e As EventArgs) Handles rb_dt1.CheckedChanged
 
         mtb_y.Enabled = True
         mtb_ms.Enabled = True
@@ -523,7 +523,7 @@ Partial Public Class frm_toiawase_set
 
     End Sub
 
-    Private Sub rb_dt2_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub rb_dt2_CheckedChanged(sender As Object, e As EventArgs) Handles rb_dt2.CheckedChanged
 
         mtb_y.Enabled = False
         mtb_ms.Enabled = False

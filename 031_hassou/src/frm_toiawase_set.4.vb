@@ -147,14 +147,14 @@ Partial Public Class frm_toiawase_set
         Call ue_query()
     End Sub
 
-    Private Sub cb_search_sumi_Click(sender As Object, e As EventArgs)
+    Private Sub cb_search_sumi_Click(sender As Object, e As EventArgs) Handles cb_search_sumi.Click
         ' Kind "2" is the other query mode, and it changes no numbering behaviour in
         ' fp_list_EditModeOff.
         is_querykbn = "2"
         Call ue_query()
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles cb_search_mi.Click
         is_querykbn = "1"
         Call ue_query()
     End Sub
@@ -247,7 +247,7 @@ Partial Public Class frm_toiawase_set
 
     End Sub
 
-    Private Sub txt_no1_Leave(sender As Object, e As EventArgs)
+    Private Sub txt_no1_Leave(sender As Object, e As EventArgs) Handles txt_no1.Leave
         ' Copying the start number to the end number makes a single-number search the default, and
         ' the user can still widen the range.
         txt_no2.Text = txt_no1.Text
@@ -256,7 +256,7 @@ Partial Public Class frm_toiawase_set
 
 #Region "リスト"
 
-    Private Sub fp_list_CellClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs)
+    Private Sub fp_list_CellClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs) Handles fp_list.CellClick
         If e.RowHeader Then
             Exit Sub
         End If
@@ -285,7 +285,7 @@ Partial Public Class frm_toiawase_set
         '入力モード設定（キー入力・編集許可時）
         im.Put(New Keystroke(Keys.Enter, Keys.None), SpreadActions.None)
     End Sub
-    Private Sub fp_list_Change(sender As Object, e As ChangeEventArgs)
+    Private Sub fp_list_Change(sender As Object, e As ChangeEventArgs) Handles fp_list.Change
 
         ' Hidden column 22 marks the row as changed, and mod_flg marks the sheet as having unsaved
         ' edits.
@@ -337,7 +337,7 @@ Partial Public Class frm_toiawase_set
 
     End Sub
 
-    Private Sub fp_list_EditModeOff(sender As Object, e As EventArgs)
+    Private Sub fp_list_EditModeOff(sender As Object, e As EventArgs) Handles fp_list.EditModeOff
 
 
         Dim beca As System.Windows.Forms.KeyEventHandler
@@ -487,7 +487,7 @@ Partial Public Class frm_toiawase_set
         End Select
     End Sub
 
-    Private Sub fp_list_EditModeOn(sender As Object, e As EventArgs)
+    Private Sub fp_list_EditModeOn(sender As Object, e As EventArgs) Handles fp_list.EditModeOn
 
         Dim beca As System.Windows.Forms.KeyEventHandler
 
@@ -537,7 +537,7 @@ Partial Public Class frm_toiawase_set
         End If
     End Sub
 
-    Private Sub cmb_syohin_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmb_syohin_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmb_syohin.SelectedIndexChanged
 
         If cmb_syohin.SelectedIndex >= 0 Then
             is_querykbn = "1"
@@ -546,7 +546,7 @@ Partial Public Class frm_toiawase_set
 
     End Sub
 
-    Private Sub cmb_syobun_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmb_syobun_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmb_syobun.SelectedIndexChanged
 
         If cmb_syobun.SelectedIndex >= 0 Then
             is_querykbn = "1"
@@ -555,7 +555,7 @@ Partial Public Class frm_toiawase_set
 
     End Sub
 
-    Private Sub cb_uke_calendars_Click(sender As Object, e As EventArgs)
+    Private Sub cb_uke_calendars_Click(sender As Object, e As EventArgs) Handles cb_uke_calendars.Click
         Dim dt_Calendar As New cmn.Frm_Calendar
 
         If dtp_s.Text = "" Then
@@ -580,7 +580,7 @@ Partial Public Class frm_toiawase_set
         dtp_s.Text = dt.ToString("yyyy/MM/dd")
     End Sub
 
-    Private Sub cb_uke_calendare_Click(sender As Object, e As EventArgs)
+    Private Sub cb_uke_calendare_Click(sender As Object, e As EventArgs) Handles cb_uke_calendare.Click
         Dim dt_Calendar As New cmn.Frm_Calendar
 
         If dtp_e.Text = "" Then
@@ -602,7 +602,7 @@ Partial Public Class frm_toiawase_set
         dtp_e.Text = dt.ToString("yyyy/MM/dd")
     End Sub
 
-    Private Sub cb_manual_cals_Click(sender As Object, e As EventArgs)
+    Private Sub cb_manual_cals_Click(sender As Object, e As EventArgs) Handles cb_manual_cals.Click
         Dim dt_Calendar As New cmn.Frm_Calendar
 
         If dtp_hidukes.Text = "" Then
@@ -624,7 +624,7 @@ Partial Public Class frm_toiawase_set
         dtp_hidukes.Text = dt.ToString("yyyy/MM/dd")
     End Sub
 
-    Private Sub cb_manual_clae_Click(sender As Object, e As EventArgs)
+    Private Sub cb_manual_clae_Click(sender As Object, e As EventArgs) Handles cb_manual_clae.Click
         Dim dt_Calendar As New cmn.Frm_Calendar
 
         If dtp_hidukee.Text = "" Then

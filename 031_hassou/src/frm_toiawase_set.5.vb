@@ -174,7 +174,7 @@ Partial Public Class frm_toiawase_set
         ClsGloval = val
     End Sub
 
-    Private Sub cb_import_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cb_import_Click(sender As System.Object, e As System.EventArgs) Handles cb_import.Click
 
         ue_import()
 

@@ -312,6 +312,13 @@ Partial Public Class frm_uketuke
 
     End Sub
 
+    Private Sub txt_uke_dt_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_uke_dt.KeyPress
+        If e.KeyChar = ChrW(Keys.Return) Then
+            Uc_header1.Select()
+            Uc_header1.CurrentCellPosition = New GrapeCity.Win.MultiRow.CellPosition(0, "customer_id")
+        End If
+    End Sub
+
     Private Sub ue_ryosyu()
         '■領収書印刷
         ue_header_getdata()

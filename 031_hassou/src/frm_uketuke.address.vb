@@ -265,4 +265,39 @@ Partial Public Class frm_uketuke
 
 #End Region
 
+    Private Sub cm_Iraicity_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cm_Iraicity.KeyPress
+        If e.KeyChar = Chr(Keys.Enter) Then
+            cm_Iraicity.Hide()
+            Uc_header1.CurrentCellPosition = New GrapeCity.Win.MultiRow.CellPosition(0, "customer_add2")
+        End If
+    End Sub
+
+    Private Sub cm_Iraitown_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cm_Iraitown.KeyPress
+        If e.KeyChar = Chr(Keys.Enter) Then
+            cm_Iraitown.Hide()
+            Uc_header1.CurrentCellPosition = New GrapeCity.Win.MultiRow.CellPosition(0, "customer_add3")
+        End If
+    End Sub
+
+    Private Sub cm_TodokeKen_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cm_TodokeKen.KeyPress
+        If e.KeyChar = Chr(Keys.Enter) Then
+            cm_TodokeKen.Hide()
+            Uc_detail1.CurrentCellPosition = New GrapeCity.Win.MultiRow.CellPosition(Uc_detail1.CurrentCellPosition.RowIndex, "customer_add1")
+        End If
+    End Sub
+
+    Private Sub cm_TodokeCity_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cm_TodokeCity.KeyPress
+        If e.KeyChar = Chr(Keys.Enter) Then
+            cm_TodokeCity.Hide()
+            Uc_detail1.CurrentCellPosition = New GrapeCity.Win.MultiRow.CellPosition(Uc_detail1.CurrentCellPosition.RowIndex, "customer_add2")
+        End If
+    End Sub
+
+    Private Sub cm_TodokeTown_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cm_TodokeTown.KeyPress
+        If e.KeyChar = Chr(Keys.Enter) Then
+            cm_TodokeTown.Hide()
+            Uc_detail1.CurrentCellPosition = New GrapeCity.Win.MultiRow.CellPosition(Uc_detail1.CurrentCellPosition.RowIndex, "customer_add3")
+        End If
+    End Sub
+
 End Class

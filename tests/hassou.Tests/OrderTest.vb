@@ -16,15 +16,14 @@ Public Class OrderTest
         Return form
     End Function
 
-    <Fact>
-    Public Sub NewOrderWithNewSenderAndRecipientIsSaved()
+    ''' <summary>Enters and saves one order of a new sender to a new recipient, as a user does.</summary>
+    Friend Shared Sub EnterOrder(company As String)
         For Each table In {"Buy", "Buy_detail", "buy_detail_syohin", "Customer", "m_syohin", "User_DenType"}
-            Db.Exec("DELETE FROM " & table & " WHERE company_cd = '311'")
+            Db.Exec("DELETE FROM " & table & " WHERE company_cd = @p0", company)
         Next
-        Db.Exec("INSERT INTO m_syohin (syohin_cd, syohin_name, tanka, company_cd) VALUES ('A1', N'りんご', 1200, '311')")
-        Db.Exec("INSERT INTO User_DenType (username, dentype, denname, hyoji_flg, denflg, company_cd, sort_no) VALUES (SYSTEM_USER, '101', N'宅急便', '1', '1', '311', 1)")
-        Dim messages = Dialogs.CollectMessages()
-        Using form = OpenNew("311")
+        Db.Exec("INSERT INTO m_syohin (syohin_cd, syohin_name, tanka, company_cd) VALUES ('A1', N'りんご', 1200, @p0)", company)
+        Db.Exec("INSERT INTO User_DenType (username, dentype, denname, hyoji_flg, denflg, company_cd, sort_no) VALUES (SYSTEM_USER, '101', N'宅急便', '1', '1', @p0, 1)", company)
+        Using form = OpenNew(company)
             Dim head = Ui.Find(Of GcMultiRow)(form, "Uc_header1")
             Dim detail = Ui.Find(Of GcMultiRow)(form, "Uc_detail1")
             Ui.Click(head, 0, "cb_new")
@@ -38,6 +37,12 @@ Public Class OrderTest
             Ui.Type(detail, 0, "syohin_id1", "A1")
             Ui.Press(form, "cb_save")
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewOrderWithNewSenderAndRecipientIsSaved()
+        Dim messages = Dialogs.CollectMessages()
+        EnterOrder("311")
         Dim buy = Db.Rows("SELECT Denno, Customer_id, Customer_name FROM Buy WHERE company_cd = '311'")
         Assert.Equal(1, buy.Rows.Count)
         Assert.Equal("依頼花子", buy.Rows(0)("Customer_name"))

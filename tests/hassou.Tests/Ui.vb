@@ -38,4 +38,40 @@ Friend Module Ui
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Clicks a cell of a spread with the mouse (a button cell raises ButtonClicked).</summary>
+    Sub ClickCell(spread As FarPoint.Win.Spread.FpSpread, row As Integer, col As Integer)
+        Dim r = spread.GetCellRectangle(0, 0, row, col)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
+        For Each name In {"OnMouseDown", "OnMouseUp"}
+            GetType(FarPoint.Win.Spread.FpSpread).GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(spread, {e})
+        Next
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Double-clicks a cell of a spread with the mouse.</summary>
+    Sub DoubleClickCell(spread As FarPoint.Win.Spread.FpSpread, row As Integer, col As Integer)
+        Dim r = spread.GetCellRectangle(0, 0, row, col)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 2, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
+        GetType(FarPoint.Win.Spread.FpSpread).GetMethod("OnMouseDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(spread, {e})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Runs the action once a window of the named form class is shown.</summary>
+    Sub OnShown(typeName As String, action As Action(Of Form))
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType().Name = typeName AndAlso x.Visible)
+                               If f Is Nothing Then Return
+                               t.Stop()
+                               action(f)
+                           End Sub
+        t.Start()
+    End Sub
+
+    ''' <summary>The rows a list preview shows.</summary>
+    Function Shown(preview As Form) As DataTable
+        Dim viewer = Find(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(preview, "CrystalReportViewer1")
+        Return CType(CType(viewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).DataSource, DataTable)
+    End Function
+
 End Module
