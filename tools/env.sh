@@ -7,7 +7,7 @@ sqlserver_up() {
   local port=$1 data=$2
   if (exec 3<>/dev/tcp/127.0.0.1/$port) 2>/dev/null; then return 0; fi
   mkdir -p "$data"
-  nohup dotnet "$ROOT/bin/sqlserver/sqlserver.dll" --port "$port" --data "$data" >"$data/sqlserver.log" 2>&1 &
+  nohup dotnet "$ROOT/bin/sqlserver/sqlserver.dll" --port "$port" --data "$data" --instance SYNEMEX >"$data/sqlserver.log" 2>&1 &
   for _ in $(seq 1 100); do
     grep -q listening "$data/sqlserver.log" 2>/dev/null && return 0
     sleep 0.2

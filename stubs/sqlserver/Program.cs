@@ -9,12 +9,14 @@ static class Program
     public static int Port = 14330;
     public static int NextSpid = 51;
     public static readonly Dictionary<int, Session> Sessions = new();
+    public static readonly List<string> Instances = new();
 
     static void Main(string[] args)
     {
         for (int i = 0; i + 1 < args.Length; i++)
             if (args[i] == "--port") Port = int.Parse(args[++i]);
             else if (args[i] == "--data") Data = args[++i];
+            else if (args[i] == "--instance") Instances.Add(args[++i]);
         Data = Path.GetFullPath(Data);
         Directory.CreateDirectory(Data);
         SQLitePCL.Batteries_V2.Init();
@@ -22,11 +24,31 @@ static class Program
         var l = new TcpListener(IPAddress.Loopback, Port);
         l.Start();
         Console.WriteLine($"listening on 127.0.0.1:{Port}");
+        if (Instances.Count > 0) new Thread(Browser) { IsBackground = true }.Start();
         while (true)
         {
             var c = l.AcceptTcpClient();
             c.NoDelay = true;
             new Thread(() => Serve(c)) { IsBackground = true }.Start();
+        }
+    }
+
+    // The SQL Server Browser's answer (UDP 1434): the port of a named instance (.\NAME) of this server.
+    static void Browser()
+    {
+        UdpClient u;
+        try { u = new UdpClient(new IPEndPoint(IPAddress.Loopback, 1434)); }
+        catch (SocketException e) { Console.Error.WriteLine($"browser not started: {e.Message}"); return; }
+        Console.WriteLine($"browser on 127.0.0.1:1434 for {string.Join(",", Instances)}");
+        while (true)
+        {
+            var from = new IPEndPoint(IPAddress.Any, 0);
+            var d = u.Receive(ref from);
+            if (d.Length < 2 || d[0] != 4) continue;
+            var name = System.Text.Encoding.ASCII.GetString(d, 1, d.Length - 1).TrimEnd('\0');
+            if (!Instances.Contains(name, StringComparer.OrdinalIgnoreCase)) continue;
+            var body = System.Text.Encoding.ASCII.GetBytes($"ServerName;{Dns.GetHostName()};InstanceName;{name.ToUpperInvariant()};IsClustered;No;Version;16.0.2000.0;tcp;{Port};;");
+            u.Send(new byte[] { 5, (byte)body.Length, (byte)(body.Length >> 8) }.Concat(body).ToArray(), body.Length + 3, from);
         }
     }
 

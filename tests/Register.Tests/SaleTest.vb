@@ -67,6 +67,37 @@ Public Class SaleTest
     End Sub
 
     <Fact>
+    Public Sub TheEightyMillimetreReceiptPrintsTheLinesTotalsAndCommentOnOneRoll()
+        SetGlobal("gstrRecceipt", "PRINT")
+        SetSetting("Receptmode", "80mm")
+        SetSetting("comment1", "RECEIPT80 COMMENT")
+        Try
+            Dim messages = Dialogs.CollectMessages()
+            Dim form = OpenRegister(10000)
+            Dim scan = Find(Of TextBox)(form, "txtBarCode")
+            Enter(scan, "100000000100500")
+            Enter(scan, "20000002++00120")
+            Enter(scan, "*3")
+            Dim started = Date.Now.AddSeconds(-1)
+            Total(form, "2000")
+            CloseRegister(form, 10860)
+
+            Assert.Empty(messages)
+            Assert.Equal(1140, CInt(Db.Scalar("SELECT change_amount FROM t_uriage_h")))
+            Dim pdf = PdfSince(started)
+            Assert.NotNull(pdf)
+            Assert.Equal(1, PageCount(pdf))
+            Dim text = PdfText(pdf)
+            Assert.Contains("110001", text)
+            Assert.Contains("2,000", text)
+            Assert.Contains("1,140", text)
+            Assert.Contains("RECEIPT80", text)
+        Finally
+            SetSetting("comment1", "")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TheFloatAndTheCashCheckAreRecordedAndTheCheckSlipPrinted()
         SetGlobal("gstrSyogo", "PRINT")
         SetSetting("Receptmode", "58mm")

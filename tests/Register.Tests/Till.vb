@@ -131,4 +131,18 @@ Public Module Till
         Return n
     End Function
 
+    ''' <summary>The literal strings shown on every page, joined.</summary>
+    Public Function PdfText(pdf As String) As String
+        Dim reader As New iTextSharp.text.pdf.PdfReader(pdf)
+        Dim all As New System.Text.StringBuilder
+        For p = 1 To reader.NumberOfPages
+            Dim content = System.Text.Encoding.ASCII.GetString(reader.GetPageContent(p))
+            For Each m As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(content, "\(([^)]*)\)")
+                all.Append(m.Groups(1).Value)
+            Next
+        Next
+        reader.Close()
+        Return all.ToString()
+    End Function
+
 End Module
