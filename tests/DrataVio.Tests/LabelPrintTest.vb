@@ -34,7 +34,7 @@ Public Class LabelPrintTest
         End Using
 
         Assert.Empty(messages)
-        Dim pdf = Printed.PdfSince(started)
+        Dim pdf = Printed.PdfWith(started, "1234-56")
         Assert.NotNull(pdf)
         Dim text = Printed.Text(pdf)
         ' The recipient's zip and phone and the start of the tracking number (names are drawn in the CJK font, not as plain strings).
@@ -55,7 +55,7 @@ Public Class LabelPrintTest
         End Using
 
         Assert.Empty(messages)
-        Dim pdf = Printed.PdfSince(started)
+        Dim pdf = Printed.PdfWith(started, "530-0001")
         Assert.NotNull(pdf)
         Dim text = Printed.Text(pdf)
         Assert.Contains("530-0001", text)
