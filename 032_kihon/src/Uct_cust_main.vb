@@ -11,16 +11,17 @@ Public Class Uct_cust_main
         ClsGloval = val
     End Sub
 
+    ''' <summary>The merge hands over the other rows' texts, each after a line break, to follow the kept text.</summary>
     Public Sub Txt_Set_memo1(ByVal val As String)
-        txt_cust_memo.Text = val
+        txt_cust_memo.Text &= val
     End Sub
 
     Public Sub Txt_Set_memo2(ByVal val As String)
-        txt_cust_memo2.Text = val
+        txt_cust_memo2.Text &= val
     End Sub
 
     Public Sub Txt_Set_priority_comment(ByVal val As String)
-        txt_priority_comment.Text = val
+        txt_priority_comment.Text &= val
     End Sub
 
 End Class

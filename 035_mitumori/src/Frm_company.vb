@@ -678,9 +678,9 @@ Public Class Frm_company
             ' Images are written on every save, as BMP files beside the executable, and
             ' InitialSetup reads them back at the next start. Any error is ignored. Because the
             ' saves run in order, a failure on inkan1 also skips inkan2 and syaban.
-            inkan1.Image.Save(My.Application.Info.DirectoryPath & "\inkan1.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
-            inkan2.Image.Save(My.Application.Info.DirectoryPath & "\inkan2.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
-            syaban.Image.Save(My.Application.Info.DirectoryPath & "\syaban.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+            inkan1.Image.Save(IO.Path.Combine(My.Application.Info.DirectoryPath, "inkan1.bmp"), System.Drawing.Imaging.ImageFormat.Bmp)
+            inkan2.Image.Save(IO.Path.Combine(My.Application.Info.DirectoryPath, "inkan2.bmp"), System.Drawing.Imaging.ImageFormat.Bmp)
+            syaban.Image.Save(IO.Path.Combine(My.Application.Info.DirectoryPath, "syaban.bmp"), System.Drawing.Imaging.ImageFormat.Bmp)
 
         Catch ex As Exception
 
@@ -1132,21 +1132,21 @@ Public Class Frm_company
         SetHasusyori()
 
         '印鑑ロード
-        If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\inkan1.bmp") = True Then
+        If My.Computer.FileSystem.FileExists(IO.Path.Combine(My.Application.Info.DirectoryPath, "inkan1.bmp")) = True Then
             ' Image files saved beside the executable take priority over the built-in resources.
-            inkan1.ImageLocation = My.Application.Info.DirectoryPath & "\inkan1.bmp"
+            inkan1.ImageLocation = IO.Path.Combine(My.Application.Info.DirectoryPath, "inkan1.bmp")
         Else
             inkan1.Image = My.Resources.inkan1
         End If
 
-        If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\inkan2.bmp") = True Then
-            inkan2.ImageLocation = My.Application.Info.DirectoryPath & "\inkan2.bmp"
+        If My.Computer.FileSystem.FileExists(IO.Path.Combine(My.Application.Info.DirectoryPath, "inkan2.bmp")) = True Then
+            inkan2.ImageLocation = IO.Path.Combine(My.Application.Info.DirectoryPath, "inkan2.bmp")
         Else
             inkan2.Image = My.Resources.inkan2
         End If
 
-        If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\syaban.bmp") = True Then
-            syaban.ImageLocation = My.Application.Info.DirectoryPath & "\syaban.bmp"
+        If My.Computer.FileSystem.FileExists(IO.Path.Combine(My.Application.Info.DirectoryPath, "syaban.bmp")) = True Then
+            syaban.ImageLocation = IO.Path.Combine(My.Application.Info.DirectoryPath, "syaban.bmp")
         Else
             syaban.Image = My.Resources.syaban
         End If

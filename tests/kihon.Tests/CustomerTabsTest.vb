@@ -1,4 +1,4 @@
-Imports FarPoint.Win.Spread
+﻿Imports FarPoint.Win.Spread
 Imports Xunit
 
 ''' <summary>The tabs of the customer screen, opened for a stored customer as the search screen's 修正 button opens it.</summary>
@@ -110,6 +110,84 @@ Public Class CustomerTabsTest
             Assert.NotNull(Printed.NewestPdf(started))
         End Using
         Assert.Equal(7, CInt(Db.Scalar("SELECT Customer_id FROM w_cust_print WHERE company_cd = '839' AND sysuser = SYSTEM_USER")))
+    End Sub
+
+    ''' <summary>Ticks the first row of a 組み合せ登録 list and saves it.</summary>
+    Private Shared Sub TickFirstAndSave(combi As Form)
+        MasterTest.Find(Of FpSpread)(combi, "fp_list").ActiveSheet.Cells(0, 0).Value = True
+        MasterTest.Press(combi, "cb_update")
+    End Sub
+
+    <Fact>
+    Public Sub RecipientIsCombinedFromTheList()
+        Db.Exec("INSERT INTO Customer (Customer_id, company_cd, Customer_name, Customer_kana, non_search_flg, send_flg, receive_flg) VALUES (901, '841', N'既存届け先', N'ｷｿﾞﾝ', '0', '0', '0')")
+        Dim messages = Dialogs.CollectMessages()
+        Using frm = OpenCustomer("841", 900)
+            Dim panel = Tab(frm, "rb_todoke", "Uct_cust_todoke1")
+            Dialogs.OnNextDialog(AddressOf TickFirstAndSave)
+            MasterTest.Press(panel, "cb_combi")
+            Assert.Equal(1, MasterTest.Find(Of FpSpread)(panel, "fp_list").ActiveSheet.RowCount)
+        End Using
+        Assert.Equal(901, CInt(Db.Scalar("SELECT Todoke_id FROM Combination WHERE company_cd = '841' AND Irainin_id = 900")))
+        Assert.Equal("1", Db.Scalar("SELECT receive_flg FROM Customer WHERE company_cd = '841' AND Customer_id = 901").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub FamilyIsCombinedFromTheList()
+        Db.Exec("INSERT INTO Customer (Customer_id, company_cd, Customer_name, Customer_kana, non_search_flg, send_flg) VALUES (901, '842', N'既存家族', N'ｷｿﾞﾝ', '0', '1')")
+        Dim messages = Dialogs.CollectMessages()
+        Using frm = OpenCustomer("842", 900)
+            Dim panel = Tab(frm, "rb_kazoku", "Uct_cust_kazoku1")
+            Dialogs.OnNextDialog(AddressOf TickFirstAndSave)
+            MasterTest.Press(panel, "cb_combi")
+        End Using
+        Dim rows = Db.Rows("SELECT setai_cd FROM Customer WHERE company_cd = '842'")
+        Assert.Equal(2, rows.Rows.Count)
+        Assert.All(rows.Rows.Cast(Of DataRow), Sub(r) Assert.Equal(900, CInt(r("setai_cd"))))
+    End Sub
+
+    <Fact>
+    Public Sub HouseholdHeadIsChanged()
+        Db.Exec("INSERT INTO Customer (Customer_id, company_cd, Customer_name, Customer_kana, non_search_flg, send_flg, setai_cd) VALUES (901, '843', N'新世帯主', N'ｱﾀﾗｼｲ', '0', '1', 900)")
+        Dim messages = Dialogs.CollectMessages()
+        Using frm = OpenCustomer("843", 900)
+            Db.Exec("UPDATE Customer SET setai_cd = 900 WHERE company_cd = '843' AND Customer_id = 900")
+            Dim panel = Tab(frm, "rb_kazoku", "Uct_cust_kazoku1")
+            Dialogs.OnNextDialog(Sub(henko)
+                                     Dim list = MasterTest.Find(Of ListBox)(henko, "lst_kazoku")
+                                     Assert.Equal(2, list.Items.Count)
+                                     list.SelectedIndex = list.Items.Cast(Of Object).ToList.FindIndex(Function(i) i.ToString.Contains("新世帯主"))
+                                     MasterTest.Press(henko, "cb_update")
+                                 End Sub)
+            MasterTest.Press(panel, "cb_setai_henko")
+        End Using
+        Dim rows = Db.Rows("SELECT setai_cd FROM Customer WHERE company_cd = '843'")
+        Assert.All(rows.Rows.Cast(Of DataRow), Sub(r) Assert.Equal(901, CInt(r("setai_cd"))))
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseHistoryIsListedAndPrinted()
+        Db.Exec("INSERT INTO Customer (Customer_id, company_cd, Customer_name, non_search_flg, receive_flg) VALUES (8, '844', N'届け先', '0', '1')")
+        Db.Exec("INSERT INTO Combination (Irainin_id, Todoke_id, company_cd) VALUES (7, 8, '844')")
+        Db.Exec("INSERT INTO m_syohin (company_cd, syohin_cd, syohin_name, tanka) VALUES ('844', 'R01', N'りんご', 500)")
+        Db.Exec("INSERT INTO Buy (Denno, den_toroku_dt, Customer_id, company_cd) VALUES (1, '2024-05-10', 7, '844')")
+        Db.Exec("INSERT INTO Buy_detail (Denno, den_toroku_dt, row_no, Customer_id, syohin_id1, syohin_name1, Syohin_su1, Syohin_tanka1, Syohin_amount1, Soryo, sort_no, company_cd) " &
+                "VALUES (1, '2024-05-10', 1, 8, 'R01', N'りんご', 2, 500, 1000, 800, 1, '844')")
+        Dim messages = Dialogs.CollectMessages()
+        Using frm = OpenCustomer("844", 7)
+            Dim panel = Tab(frm, "rb_rireki", "Uct_cust_rireki1")
+            MasterTest.Find(Of Control)(panel, "txt_dts").Text = "2024/05/01"
+            MasterTest.Find(Of Control)(panel, "txt_dte").Text = "2024/05/31"
+            MasterTest.Press(panel, "cb_search")
+            Dim list = MasterTest.Find(Of FpSpread)(panel, "fp_list").ActiveSheet
+            Assert.Equal(1, list.RowCount)
+            Assert.Equal("りんご", list.Cells(0, 2).Value.ToString)
+            Dim started = Date.Now
+            Printed.PrintFromPreview()
+            MasterTest.Press(panel, "cb_print")
+            Assert.NotNull(Printed.NewestPdf(started))
+        End Using
+        Assert.Empty(messages)
     End Sub
 
 End Class

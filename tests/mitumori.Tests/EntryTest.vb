@@ -4,7 +4,7 @@ Imports Xunit
 ''' <summary>見積入力, 受注入力 and 入金入力 as the 見積り作成 menu opens them, saved through their own buttons.</summary>
 Public Class EntryTest
 
-    Private Shared Function Open(Of T As {Form, cls.If_plugin, New})(com As String) As T
+    Friend Shared Function Open(Of T As {Form, cls.If_plugin, New})(com As String) As T
         Dim glovals As Object = New cls.Cls_GlovalValiable With {.gs_company = com, .gde_tax = 0.1D}
         Dim frm As New T
         frm.SetValue(glovals)
@@ -13,11 +13,11 @@ Public Class EntryTest
         Return frm
     End Function
 
-    Private Shared Sub Press(form As Control, name As String)
+    Friend Shared Sub Press(form As Control, name As String)
         DirectCast(form.Controls.Find(name, True)(0), IButtonControl).PerformClick()
     End Sub
 
-    Private Shared Sub Type(grid As FpSpread, row As Integer, col As Integer, text As String)
+    Friend Shared Sub Type(grid As FpSpread, row As Integer, col As Integer, text As String)
         grid.ActiveSheet.SetActiveCell(row, col)
         grid.EditMode = True
         grid.EditingControl.Text = text
@@ -25,7 +25,7 @@ Public Class EntryTest
     End Sub
 
     ''' <summary>Runs the action once on the first shown window of the named form class.</summary>
-    Private Shared Sub WhenShown(formTypeName As String, action As Action(Of Form))
+    Friend Shared Sub WhenShown(formTypeName As String, action As Action(Of Form))
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType().Name = formTypeName AndAlso x.Visible)

@@ -1,4 +1,4 @@
-Imports Xunit
+﻿Imports Xunit
 
 ''' <summary>The 保守 tab of mitumori.exe's menu: the database backed up to a file and restored from it.</summary>
 Public Class MaintenanceTest
@@ -35,6 +35,20 @@ Public Class MaintenanceTest
         Assert.DoesNotContain(messages, Function(m) m.Contains("失敗"))
         Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM m_company WHERE company_cd = '859'")))
         IO.File.Delete(file)
+    End Sub
+
+    <Fact>
+    Public Sub DatabaseIsCompacted()
+        ProgramSettings.PointAtTestDatabase("mitumori", "TAKUHAI2008ConnectionString")
+        Dim messages = Dialogs.CollectMessages()
+        Dialogs.CloseWhenShown("Frm_ninsyo")
+        Using menu As New mitumori.Frm_menu
+            menu.Show()
+            Application.DoEvents()
+            PressOnItsTab(menu, "cb_asyuku")
+        End Using
+        Assert.Empty(messages.Where(Function(m) Not m.Contains("利用可能")))
+        Assert.True(CInt(Db.Scalar("SELECT COUNT(*) FROM m_company")) > 0)
     End Sub
 
 End Class

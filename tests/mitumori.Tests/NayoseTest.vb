@@ -1,4 +1,4 @@
-Imports Xunit
+﻿Imports Xunit
 
 ''' <summary>名寄せ: duplicate customers found by the ticked fields, and the simple tool's merge.</summary>
 Public Class NayoseTest
@@ -55,6 +55,94 @@ Public Class NayoseTest
         Dim owners = Db.Rows("SELECT DISTINCT Customer_id FROM t_jutyu_h WHERE company_cd = '862'")
         Assert.Equal(1, owners.Rows.Count)
         Assert.Equal(kept, CInt(owners.Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub MemosOfTheGroupAreKeptOnMerge()
+        For Each c In {(1, "0311114444", "古い住所"), (2, "0311115555", "贈答多し")}
+            Db.Exec("INSERT INTO Customer (company_cd, Customer_id, Customer_name, Customer_kana, Customer_tel, send_flg, Cust_memo) VALUES ('868', @p0, N'田中一郎', N'ﾀﾅｶｲﾁﾛｳ', @p1, '1', @p2)", c.Item1, c.Item2, c.Item3)
+        Next
+        Dim messages = Dialogs.CollectMessages()
+        Dim glovals As Object = New cls.Cls_GlovalValiable With {.gs_company = "868"}
+        Using frm As New nayose.Frm_nayose
+            frm.SetValue(glovals)
+            frm.Show()
+            Application.DoEvents()
+            DirectCast(frm.Controls.Find("chb_simei", True)(0), CheckBox).Checked = True
+            DirectCast(frm.Controls.Find("btnSearch", True)(0), Button).PerformClick()
+            Dialogs.OnNextDialog(Sub(detail)
+                                     Dialogs.OnNextDialog(Sub(memo)
+                                                              DirectCast(memo.Controls.Find("chk_memo1", True)(0), CheckBox).Checked = True
+                                                              DirectCast(memo.Controls.Find("cb_ok", True)(0), Button).PerformClick()
+                                                          End Sub)
+                                     DirectCast(detail.Controls.Find("cb_memo", True)(0), Button).PerformClick()
+                                     DirectCast(detail.Controls.Find("cb_exe", True)(0), Button).PerformClick()
+                                     detail.Close()
+                                 End Sub)
+            Dim grid = DirectCast(frm.Controls.Find("FpSpread1", True)(0), FarPoint.Win.Spread.FpSpread)
+            grid.ActiveSheet.SetActiveCell(0, 0)
+            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Space)})
+        End Using
+        Dim memos = Db.Rows("SELECT Cust_memo FROM Customer WHERE company_cd = '868'")
+        Assert.Equal(1, memos.Rows.Count)
+        Assert.Contains("古い住所", memos.Rows(0)(0).ToString)
+        Assert.Contains("贈答多し", memos.Rows(0)(0).ToString)
+    End Sub
+
+    ''' <summary>nayose.exe's own tools read the company and the database from their settings.</summary>
+    Private Shared Sub PointToolsAt(company As String)
+        ProgramSettings.PointAtTestDatabase("nayose")
+        Dim type = Reflection.Assembly.Load("nayose").GetType("nayose.My.MySettings")
+        DirectCast(type.GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)("compcd") = company
+    End Sub
+
+    ''' <summary>Opens a tool from nayose.exe's menu, searches by name and runs its merge.</summary>
+    Private Shared Sub RunTool(button As String)
+        Dim messages = Dialogs.CollectMessages()
+        Using menu As New nayose.Frm_menu
+            menu.Show()
+            Application.DoEvents()
+            Dialogs.OnNextDialog(Sub(tool)
+                                     DirectCast(tool.Controls.Find("chb_simei", True)(0), CheckBox).Checked = True
+                                     DirectCast(tool.Controls.Find("btnSearch", True)(0), Button).PerformClick()
+                                     Dim grid = DirectCast(tool.Controls.Find("gvUnify", True)(0), DataGridView)
+                                     If button = "Button2" Then grid.Rows(1).Cells("CB1").Value = True
+                                     DirectCast(tool.Controls.Find("btnUnify", True)(0), Button).PerformClick()
+                                     tool.Close()
+                                 End Sub)
+            DirectCast(menu.Controls.Find(button, True)(0), Button).PerformClick()
+        End Using
+        Assert.Empty(messages)
+    End Sub
+
+    <Fact>
+    Public Sub SimpleToolMergesDuplicatesWithTheirOrders()
+        PointToolsAt("869")
+        For Each id In {5, 6}
+            Db.Exec("INSERT INTO Customer (company_cd, Customer_id, Customer_name) VALUES ('869', @p0, N'高橋次郎')", id)
+            Db.Exec("INSERT INTO Buy (Denno, den_toroku_dt, Customer_id, company_cd) VALUES (@p0, '2024-06-01', @p0, '869')", id)
+        Next
+        Try
+            RunTool("Button1")
+        Finally
+            PointToolsAt("001")
+        End Try
+        Assert.Equal(5, CInt(Db.Scalar("SELECT Customer_id FROM Customer WHERE company_cd = '869'")))
+        Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM Buy WHERE company_cd = '869' AND Customer_id <> 5")))
+    End Sub
+
+    <Fact>
+    Public Sub SimpleToolDeletesTheTickedDuplicate()
+        PointToolsAt("870")
+        For Each id In {5, 6}
+            Db.Exec("INSERT INTO Customer (company_cd, Customer_id, Customer_name) VALUES ('870', @p0, N'伊藤三郎')", id)
+        Next
+        Try
+            RunTool("Button2")
+        Finally
+            PointToolsAt("001")
+        End Try
+        Assert.Equal(5, CInt(Db.Scalar("SELECT Customer_id FROM Customer WHERE company_cd = '870'")))
     End Sub
 
 End Class
