@@ -341,7 +341,7 @@ Partial Public Class Frm_option
         Try
             ' An empty picture box (Image is Nothing) or a failed write is swallowed, and the bmp
             ' file is left as it was. picture_modflg is still cleared below.
-            Me.syaban.Image.Save(My.Application.Info.DirectoryPath & "\syaban.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+            Me.syaban.Image.Save(IO.Path.Combine(My.Application.Info.DirectoryPath, "syaban.bmp"), System.Drawing.Imaging.ImageFormat.Bmp)
         Catch ex As Exception
 
         End Try

@@ -399,9 +399,9 @@ Partial Public Class Frm_option
         txt_sei_biko4.Text = path
 
         ' A syaban.bmp beside the executable takes the place of the built-in image.
-        If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\syaban.bmp") Then
+        If My.Computer.FileSystem.FileExists(IO.Path.Combine(My.Application.Info.DirectoryPath, "syaban.bmp")) Then
             '柄を表示
-            syaban.ImageLocation = My.Application.Info.DirectoryPath & "\syaban.bmp"
+            syaban.ImageLocation = IO.Path.Combine(My.Application.Info.DirectoryPath, "syaban.bmp")
         Else
             '標準画像を表示
             syaban.Image = My.Resources.syaban
