@@ -102,6 +102,8 @@ Public Class Frm_Preview
             Dim ta_h As New kihon.Ds_kihonTableAdapters.cust_rireki_hTableAdapter
             Dim ta_d As New kihon.Ds_kihonTableAdapters.cust_rireki_dTableAdapter
             Dim ds As New kihon.Ds_kihon
+            ta_h.Connection.ConnectionString = GetSQLCLIConnectionString()
+            ta_d.Connection.ConnectionString = GetSQLCLIConnectionString()
             Dim dt_s As Date = If(ClsGloval.ukes = Date.MinValue, New Date(1900, 1, 1), ClsGloval.ukes)
             Dim dt_e As Date = If(ClsGloval.ukee = Date.MinValue, New Date(9998, 12, 31), ClsGloval.ukee)
             ta_h.Fill(ds.cust_rireki_h, ClsGloval.gs_company, dt_s, dt_e)
@@ -145,6 +147,11 @@ Public Class Frm_Preview
     Private Sub cb_print_Click(sender As Object, e As EventArgs) Handles cb_print.Click
         If CrystalReportViewer1.ReportSource Is Nothing Then Exit Sub
         If ue_print() AndAlso dentype <> "" Then
+            Dim kobetu As Frm_kobetu_print = Application.OpenForms.OfType(Of Frm_kobetu_print).FirstOrDefault()
+            If kobetu IsNot Nothing Then
+                kobetu.ue_rireki()
+                Exit Sub
+            End If
             Using season As New cls.Cls_Season
                 season.CreatePrintRireki(dentype, denname & "を印刷", ClsGloval.gs_company)
             End Using

@@ -607,7 +607,7 @@ Partial Public Class Frm_season_print
                 lfrmkobetu_print.is_dentype = ListDentype(cbo_dentype.SelectedIndex)
                 lfrmkobetu_print.is_denname = cbo_dentype.Text
                 lfrmkobetu_print.ib_dmeject = Me.dm_eject.Checked
-                lfrmkobetu_print.ShowDialog()
+                lfrmkobetu_print.ShowDialog(Me)
                 lfrmkobetu_print.Dispose()
 
                 '再表示

@@ -82,12 +82,34 @@ Partial Public Class Frm_season_print
         ue_query()
     End Sub
 
-    ''' <summary>頒布会の会員（その名簿で注文のあるお客様）を一覧に呼び出す</summary>
+    ''' <summary>頒布会の会員（m_hanpukai のその名簿の会員）を一覧に呼び出す</summary>
     Private Sub ue_query_hanpu()
-        is_addwhere = "and ( Customer.Customer_id in ( SELECT Buy.Customer_id FROM Buy " &
-                      "WHERE Buy.company_cd = Customer.company_cd and Buy.meibo_id = " & CDec(meiboid).ToString & " ) ) "
+        is_addwhere = "and ( Customer.Customer_id in ( SELECT m_hanpukai.Customer_id FROM m_hanpukai " &
+                      "WHERE m_hanpukai.company_cd = Customer.company_cd and m_hanpukai.meibo_id = " & CDec(meiboid).ToString & " ) ) "
         ue_query()
         hanpu_flg = True
+    End Sub
+
+    ''' <summary>頒布会会員データ呼び出し: the roster is chosen in yoyaku's roster lookup (yoyaku.dll beside season.dll).</summary>
+    Private Sub cb_hanpu_Click(sender As Object, e As EventArgs) Handles cb_hanpu.Click
+        Dim asm As Reflection.Assembly = Reflection.Assembly.LoadFrom(IO.Path.Combine(My.Application.Info.DirectoryPath, "yoyaku.dll"))
+        Dim frm As Object = Activator.CreateInstance(asm.GetType("yoyaku.Frm_lookup_meibo"), New Object() {ClsGloval})
+        frm.ShowDialog()
+        If frm.ib_rt Then
+            meiboid = frm.meiboid
+            meiboname = frm.meibo_name
+            hanpu_mode = True
+            ue_query_hanpu()
+        End If
+        frm.Dispose()
+    End Sub
+
+    ''' <summary>個別印刷: one customer's order form, built and printed as 印刷 does, with only that customer's row ticked.</summary>
+    Friend Sub ue_print_kobetu(ByVal customer_id As Long)
+        For i As Integer = 0 To fps_list.RowCount - 1
+            fps_list.Cells(i, dc_check.IndexNo).Value = (CLng(fps_list.Cells(i, 22).Value) = customer_id)
+        Next
+        ue_print()
     End Sub
 
     Private Sub CSVデータ出力ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CSVデータ出力ToolStripMenuItem.Click

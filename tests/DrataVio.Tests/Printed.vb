@@ -21,11 +21,20 @@ Public Module Printed
         For i = 1 To 60
             Dim found = dirs.Where(AddressOf IO.Directory.Exists).SelectMany(Function(d) IO.Directory.GetFiles(d, "*.pdf")).
                 Where(Function(f) IO.File.GetLastWriteTime(f) >= started).OrderByDescending(Function(f) IO.File.GetLastWriteTime(f)).
-                FirstOrDefault(Function(f) Text(f).Contains(expected))
+                FirstOrDefault(Function(f) ReadableWith(f, expected))
             If found IsNot Nothing Then Return found
             Threading.Thread.Sleep(500)
         Next
         Return Nothing
+    End Function
+
+    ' A PDF that cups-pdf is still writing can't be read yet: it is passed over until the next look.
+    Private Function ReadableWith(pdf As String, expected As String) As Boolean
+        Try
+            Return Text(pdf).Contains(expected)
+        Catch ex As IO.IOException
+            Return False
+        End Try
     End Function
 
     Public Function PageCount(pdf As String) As Integer

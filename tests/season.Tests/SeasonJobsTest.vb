@@ -30,9 +30,11 @@ Public Class SeasonJobsTest
         Next
     End Sub
 
-    Private Shared Function Open(company As String, menu As season.EnumMenuKbn, title As String) As season.Frm_season_print
+    Private Shared Function Open(company As String, menu As season.EnumMenuKbn, title As String, Optional etc As Boolean = False) As season.Frm_season_print
         Dim form As New season.Frm_season_print
-        form.SetValue(New cls.Cls_GlovalValiable With {.gs_company = company})
+        Dim glovals As New cls.Cls_GlovalValiable With {.gs_company = company}
+        glovals.ClsUnit.Etc = etc
+        form.SetValue(glovals)
         form.w_title = title
         form.MenuKbn = menu
         form.Show()
@@ -40,6 +42,18 @@ Public Class SeasonJobsTest
         Find(Of RadioButton)(form, "rb_print").Checked = True
         Press(form, "cb_on")
         Return form
+    End Function
+
+    ''' <summary>Printed.PdfWith, asked again when it met a file cups-pdf is still writing.</summary>
+    Private Shared Function PdfWith(started As Date, expected As String) As String
+        For i = 1 To 20
+            Try
+                Return Printed.PdfWith(started, expected)
+            Catch ex As IO.IOException
+                Threading.Thread.Sleep(500)
+            End Try
+        Next
+        Return Nothing
     End Function
 
     ''' <summary>Once a window of the named form class is up, runs the action on it (on the UI thread).</summary>
@@ -56,7 +70,7 @@ Public Class SeasonJobsTest
 
     <Fact>
     Public Sub OrderFormsForTwoCustomersArePrintedToPdf()
-        Company("S11", "998", "SATO", "KATO")
+        Company("S11", "998", "SA11", "KA11")
         Dim messages = Dialogs.CollectMessages()
         Dim started = Date.Now.AddSeconds(-1)
         Using form = Open("S11", season.EnumMenuKbn.ch, "注文書一括印刷")
@@ -74,11 +88,11 @@ Public Class SeasonJobsTest
             Press(form, "cb_print")
         End Using
         Assert.Empty(messages)
-        Dim pdf = Printed.PdfSince(started)
+        Dim pdf = PdfWith(started, "SA11")
         Assert.NotNull(pdf)
         Dim text = Printed.Text(pdf)
-        Assert.Contains("SATO", text)
-        Assert.Contains("KATO", text)
+        Assert.Contains("SA11", text)
+        Assert.Contains("KA11", text)
         Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM m_print_taisyo WHERE company_cd = 'S11'")))
     End Sub
 
@@ -110,9 +124,7 @@ Public Class SeasonJobsTest
             Press(form, "cb_print")
         End Using
         Assert.Empty(messages)
-        Dim pdf = Printed.PdfSince(started)
-        Assert.NotNull(pdf)
-        Assert.Contains("1500", Printed.Text(pdf).Replace(",", ""))
+        Assert.NotNull(PdfWith(started, "1500"))
         Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM m_print_taisyo WHERE company_cd = 'S12'")))
     End Sub
 
@@ -138,6 +150,7 @@ Public Class SeasonJobsTest
     <Fact>
     Public Sub PostcardsArePrintedForTheTickedCustomers()
         Company("S13", "52", "SATO", "KATO")
+        Db.Exec("UPDATE Customer SET Customer_tel = '03-1313-0002' WHERE company_cd = 'S13' AND Customer_id = 2")
         Dim messages = Dialogs.CollectMessages()
         Dim started = Date.Now.AddSeconds(-1)
         Using form = Open("S13", season.EnumMenuKbn.ss, "はがき・ラベル印刷")
@@ -146,16 +159,14 @@ Public Class SeasonJobsTest
             Press(form, "cb_print")
         End Using
         Assert.Empty(messages)
-        Dim pdf = Printed.PdfSince(started)
-        Assert.NotNull(pdf)
-        ' One print job per customer: the newest is the second customer's postcard.
-        Assert.Contains("1000002", Printed.Text(pdf).Replace("-", ""))
+        ' One print job per customer: the second customer's postcard.
+        Assert.NotNull(PdfWith(started, "03-1313-0002"))
         Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM m_print_taisyo WHERE company_cd = 'S13'")))
     End Sub
 
     <Fact>
     Public Sub LabelsArePrintedOnTheChosenSheet()
-        Company("S14", "52", "SATO", "KATO")
+        Company("S14", "52", "SA14", "KA14")
         Dim messages = Dialogs.CollectMessages()
         Dim started = Date.Now.AddSeconds(-1)
         Using form = Open("S14", season.EnumMenuKbn.ss, "はがき・ラベル印刷")
@@ -165,18 +176,18 @@ Public Class SeasonJobsTest
             Press(form, "cb_print")
         End Using
         Assert.Empty(messages)
-        Dim pdf = Printed.PdfWith(started, "SATO")
+        Dim pdf = PdfWith(started, "SA14")
         Assert.NotNull(pdf)
         Dim text = Printed.Text(pdf)
         Assert.Contains("100-0001", text)
-        Assert.Contains("SATO", text)
-        Assert.Contains("KATO", text)
+        Assert.Contains("SA14", text)
+        Assert.Contains("KA14", text)
         Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM m_print_taisyo WHERE company_cd = 'S14'")))
     End Sub
 
     <Fact>
     Public Sub CustomerListIsPrinted()
-        Company("S15", "998", "SATO", "KATO")
+        Company("S15", "998", "SA15", "KA15")
         Dim messages = Dialogs.CollectMessages()
         Dim started = Date.Now.AddSeconds(-1)
         Using form = Open("S15", season.EnumMenuKbn.cu, "お客様名簿印刷")
@@ -185,11 +196,9 @@ Public Class SeasonJobsTest
             Press(form, "cb_print")
         End Using
         Assert.Empty(messages)
-        Dim pdf = Printed.PdfSince(started)
+        Dim pdf = PdfWith(started, "SA15")
         Assert.NotNull(pdf)
-        Dim text = Printed.Text(pdf)
-        Assert.Contains("SATO", text)
-        Assert.Contains("KATO", text)
+        Assert.Contains("KA15", Printed.Text(pdf))
         Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM m_print_taisyo WHERE company_cd = 'S15'")))
     End Sub
 
@@ -245,7 +254,7 @@ Public Class SeasonJobsTest
         Press(form, "cb_print")
         form.Close()
         Assert.Empty(messages)
-        Assert.NotNull(Printed.PdfWith(started, "100-0002"))
+        Assert.NotNull(PdfWith(started, "100-0002"))
     End Sub
 
     <Fact>
@@ -273,12 +282,12 @@ Public Class SeasonJobsTest
         End Using
         Assert.Empty(messages)
         Assert.Equal({"1:1", "1:4", "3:3"}, Db.Rows("SELECT irai_cd, todoke_cd FROM w_tyumon WHERE company_cd = 'S19' AND sysuser = SYSTEM_USER ORDER BY irai_cd, todoke_cd").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ":" & CInt(r(1))).ToArray())
-        Assert.NotNull(Printed.PdfWith(started, "HANAKO"))
+        Assert.NotNull(PdfWith(started, "HANAKO"))
     End Sub
 
     <Fact>
     Public Sub FreeLayoutPostcardsAreFilledFromTheChosenWorkbook()
-        Company("S20", "52", "SATO", "KATO")
+        Company("S20", "52", "SA20", "KA20")
         Dim layout = IO.Path.Combine(IO.Path.GetTempPath(), "hagaki-s20.xlsx")
         Using pkg As New OfficeOpenXml.ExcelPackage()
             Dim ws = pkg.Workbook.Worksheets.Add("レイアウト")
@@ -303,12 +312,12 @@ Public Class SeasonJobsTest
             Press(form, "cb_print")
         End Using
         Assert.Empty(messages)
-        Dim pdf = Printed.PdfWith(started, "SATO")
+        Dim pdf = PdfWith(started, "SA20")
         Assert.NotNull(pdf)
         Dim text = Printed.Text(pdf)
         Assert.Contains("100-000", text)
-        Assert.Contains("SATO", text)
-        Assert.Contains("KATO", text)
+        Assert.Contains("SA20", text)
+        Assert.Contains("KA20", text)
     End Sub
 
     <Fact>
@@ -339,7 +348,7 @@ Public Class SeasonJobsTest
 
     <Fact>
     Public Sub FreeLayoutOrderFormsAreFilledFromTheChosenWorkbook()
-        Company("S22", "998", "SATO", "KATO")
+        Company("S22", "998", "SA22", "KA22")
         Db.Exec("DELETE FROM Combination WHERE company_cd = 'S22'")
         Db.Exec("INSERT INTO Combination (Irainin_id, Todoke_id, company_cd) VALUES (1, 1, 'S22'), (2, 2, 'S22')")
         Dim layout = IO.Path.Combine(IO.Path.GetTempPath(), "tyumon-s22.xlsx")
@@ -380,9 +389,120 @@ Public Class SeasonJobsTest
             Press(form, "cb_print")
         End Using
         Assert.Equal({"表示するまでに時間がかかります。よろしいですか？"}, messages)
-        Dim pdf = Printed.PdfWith(started, "SATO")
+        Dim pdf = PdfWith(started, "SA22")
         Assert.NotNull(pdf)
-        Assert.Contains("KATO", Printed.Text(pdf))
+        Assert.Contains("KA22", Printed.Text(pdf))
+    End Sub
+
+    <Fact>
+    Public Sub SinglePrintPrintsEachChosenCustomerAloneWithAHistoryOfItsOwn()
+        Company("S23", "998", "KOBA", "KOBB")
+        Dim messages = Dialogs.CollectMessages()
+        Dim pdfs As New List(Of String)
+        Using form = Open("S23", season.EnumMenuKbn.ch, "注文書一括印刷")
+            WhenShown("Frm_kobetu_print", Sub(dlg)
+                                              Dim grid = Find(Of DataGridView)(dlg, "dg_list")
+                                              For Each row As DataGridViewRow In grid.Rows
+                                                  Dim started = Date.Now.AddSeconds(-1)
+                                                  grid.CurrentCell = row.Cells("Customer_name")
+                                                  WhenShown("Frm_con_tyumonsyo2", Sub(con) Press(con, "cb_ok"))
+                                                  PrintFromPreview("Frm_Preview")
+                                                  Press(dlg, "cb_print")
+                                                  Assert.Equal("済", CStr(row.Cells("printed").Value))
+                                                  pdfs.Add(Printed.Text(PdfWith(started, CStr(row.Cells("Customer_name").Value))))
+                                              Next
+                                              Press(dlg, "cb_close")
+                                          End Sub)
+            Press(form, "cb_kobetu_print")
+        End Using
+        Assert.Empty(messages)
+        ' Listed by kana: KOBA (ｶﾅ1) first; each form holds its own customer only.
+        Assert.Equal(2, pdfs.Count)
+        Assert.Contains("KOBA", pdfs(0))
+        Assert.DoesNotContain("KOBB", pdfs(0))
+        Assert.Contains("KOBB", pdfs(1))
+        Assert.DoesNotContain("KOBA", pdfs(1))
+        Assert.Equal({"1:TYPE998を印刷", "2:TYPE998を印刷"}, Db.Rows("SELECT Customer_id, save_name FROM m_print_taisyo WHERE company_cd = 'S23' ORDER BY id").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ":" & CStr(r(1))).ToArray())
+        Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM w_kobetu_rireki WHERE company_cd = 'S23'")))
+    End Sub
+
+    <Fact>
+    Public Sub DistributionClubMembersAreListedFromTheChosenRoster()
+        Company("S24", "998", "SATO", "KATO", "MAEDA")
+        For Each table In {"m_hanpu_meibo", "m_hanpukai"}
+            Db.Exec("DELETE FROM " & table & " WHERE company_cd = 'S24'")
+        Next
+        Db.Exec("INSERT INTO m_hanpu_meibo (meibo_id, meibo_name, company_cd) VALUES (924, N'S24 CLUB', 'S24')")
+        Db.Exec("INSERT INTO m_hanpukai (Customer_id, meibo_id, company_cd, sort_no) VALUES (1, 924, 'S24', 1), (3, 924, 'S24', 2)")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = Open("S24", season.EnumMenuKbn.ch, "注文書一括印刷", etc:=True)
+            Dim sheet = Find(Of FpSpread)(form, "fp_list").ActiveSheet
+            Assert.Equal(3, sheet.RowCount)
+            WhenShown("Frm_lookup_meibo", Sub(dlg) ClickCell(Find(Of FpSpread)(dlg, "fp_list"), 0, 0))
+            Press(form, "cb_hanpu")
+            Assert.Equal({"MAEDA", "SATO"}, Enumerable.Range(0, sheet.RowCount).Select(Function(r) sheet.Cells(r, 5).Text).OrderBy(Function(x) x).ToArray())
+        End Using
+        Assert.Empty(messages)
+    End Sub
+
+    ''' <summary>Clicks a cell of a spread with the mouse (a button cell raises ButtonClicked).</summary>
+    Private Shared Sub ClickCell(spread As FpSpread, row As Integer, col As Integer)
+        Dim r = spread.GetCellRectangle(0, 0, row, col)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
+        For Each name In {"OnMouseDown", "OnMouseUp"}
+            GetType(FpSpread).GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(spread, {e})
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub SelectedCustomersListIsPrinted()
+        Company("S25", "998", "SA25", "KA25")
+        Dim messages = Dialogs.CollectMessages()
+        Dim started = Date.Now.AddSeconds(-1)
+        Using form = Open("S25", season.EnumMenuKbn.cu, "お客様名簿印刷")
+            PrintFromPreview("Frm_Preview")
+            Press(form, "cb_list_print")
+        End Using
+        Assert.Empty(messages)
+        Dim pdf = PdfWith(started, "SA25")
+        Assert.NotNull(pdf)
+        Assert.Contains("KA25", Printed.Text(pdf))
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseListIsPrintedForTheTickedCustomersDeliveries()
+        Company("S26", "998", "SA26", "KA26")
+        Db.Exec("DELETE FROM Combination WHERE company_cd = 'S26'")
+        Db.Exec("DELETE FROM Buy_detail WHERE company_cd = 'S26'")
+        Db.Exec("INSERT INTO Combination (Irainin_id, Todoke_id, company_cd) VALUES (1, 2, 'S26')")
+        Db.Exec("INSERT INTO Buy_detail (Denno, den_toroku_dt, row_no, Customer_id, company_cd) VALUES (2601, GETDATE(), 1, 2, 'S26')")
+        Dim messages = Dialogs.CollectMessages()
+        Dim started = Date.Now.AddSeconds(-1)
+        Using form = Open("S26", season.EnumMenuKbn.ca, "購入商品名簿印刷")
+            PrintFromPreview("Frm_Preview")
+            Press(form, "cb_print")
+        End Using
+        Assert.Empty(messages)
+        ' SA26 sent to KA26: the list holds both.
+        Dim pdf = PdfWith(started, "KA26")
+        Assert.NotNull(pdf)
+        Assert.Contains("SA26", Printed.Text(pdf))
+    End Sub
+
+    <Fact>
+    Public Sub ExcelToolDataIsBuiltForTheTickedCustomersOnceTheMenuSwitchesTheButton()
+        Company("S27", "998", "SA27", "KA27", "MA27")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = Open("S27", season.EnumMenuKbn.ch, "注文書一括印刷")
+            Find(Of FpSpread)(form, "fp_list").ActiveSheet.Cells(2, 3).Value = False
+            Dim item = DirectCast(form.GetType().GetProperty("EXCELデータ抽出ToolStripMenuItem", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), ToolStripMenuItem)
+            item.PerformClick()
+            Assert.Equal(item.Text, Find(Of Button)(form, "cb_export").Text)
+            WhenShown("Frm_con_tyumonsyo2", Sub(con) Press(con, "cb_ok"))
+            Press(form, "cb_export")
+        End Using
+        Assert.Empty(messages)
+        Assert.Equal({"KA27", "SA27"}, Db.Rows("SELECT DISTINCT c.Customer_name FROM w_tyumon w JOIN Customer c ON c.company_cd = w.company_cd AND c.Customer_id = w.irai_cd WHERE w.company_cd = 'S27' AND w.sysuser = SYSTEM_USER ORDER BY c.Customer_name").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
     End Sub
 
 End Class

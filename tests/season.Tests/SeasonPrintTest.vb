@@ -87,4 +87,18 @@ Public Class SeasonPrintTest
         form.Close()
     End Sub
 
+    <Fact>
+    Public Sub PrintTargetListIsDeleted()
+        Db.Exec("INSERT INTO m_print_taisyo (id, company_cd, Customer_id, bunrui, save_name) VALUES (5, 'S05', 1, '1', N'冬の案内'), (5, 'S05', 2, '1', N'冬の案内')")
+        Dim messages = Dialogs.CollectMessages()
+        Dim form As New season.Frm_print_taisyo
+        form.SetValue(New cls.Cls_GlovalValiable With {.gs_company = "S05"})
+        form.Show()
+        Application.DoEvents()
+        Press(form, "cb_delete")
+        Assert.Equal({"選択された印刷対象者を削除します。よろしいですか？"}, messages)
+        Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM m_print_taisyo WHERE company_cd = 'S05'")))
+        form.Close()
+    End Sub
+
 End Class
