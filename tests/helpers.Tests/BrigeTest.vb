@@ -12,8 +12,19 @@ Public Class BrigeTest
         End Using
     End Function
 
-    <Fact(Skip:="brige.exe 2 stops at a message box in cls.Cls_Tyumon.CreateTyumonHeader (the order header's checks); not yet traced")>
+    <Fact>
     Public Sub AWebOrderBecomesAnOrderWithItsCustomersAndInvoice()
+        ' brige takes the company only when the login has its default slip type (使用伝票設定), as a user's setup leaves it.
+        Dim slip = Db.Scalar("SELECT syoki_flg FROM User_DenType WHERE company_cd = '001' AND username = SYSTEM_USER AND dentype = '101'")
+        Db.Exec("UPDATE User_DenType SET syoki_flg = '1' WHERE company_cd = '001' AND username = SYSTEM_USER AND dentype = '101'")
+        Try
+            TakeAWebOrder()
+        Finally
+            Db.Exec("UPDATE User_DenType SET syoki_flg = @p0 WHERE company_cd = '001' AND username = SYSTEM_USER AND dentype = '101'", slip)
+        End Try
+    End Sub
+
+    Private Shared Sub TakeAWebOrder()
         Dim orderno = 7700000 + New Random().Next(99999)
         Dim orderdate = New Date(2026, 11, 3, 10, 20, 30)
         Db.Exec("IF NOT EXISTS (SELECT * FROM m_syohin WHERE company_cd = '001' AND syohin_cd = 'WEB77') INSERT INTO m_syohin (company_cd, syohin_cd, syohin_name, tanka, syo_flg, kumiawase_flg) VALUES ('001', 'WEB77', N'ウェブりんご', 1500, '1', '0')")

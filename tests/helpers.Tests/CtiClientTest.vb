@@ -26,31 +26,38 @@ Public Class CtiClientTest
     Public Sub AnIncomingCallIsLoggedAndOpensTheCallersRecord()
         Db.Exec("INSERT INTO Customer (Customer_id, company_cd, Customer_name, Customer_kana, Customer_tel, non_search_flg, send_flg) VALUES (9912301, '001', N'着信太郎', N'ﾁｬｸｼﾝﾀﾛｳ', '03-7777-1234', '0', '1')")
         Db.Exec("IF NOT EXISTS (SELECT * FROM User_DenType WHERE company_cd = '001' AND username = SYSTEM_USER AND syoki_flg = '1') INSERT INTO User_DenType (username, company_cd, dentype, denname, hyoji_flg, syoki_flg) VALUES (SYSTEM_USER, '001', 96, N'着信', '1', '1')")
+        Dim port = ""
+        cmn.cmnModule.GetIniFile("CTI", "port", port)
         cmn.cmnModule.SetIniFile("CTI", "CTI", "1")
         cmn.cmnModule.SetIniFile("CTI", "port", "0")
         Dim messages = Dialogs.CollectMessages()
 
-        Using form As New Frm_rireki
-            form.Show()
-            CtiMain.Rireki = form
-            CtiMain.Start(form)
-            Using phone As New Net.Sockets.TcpClient("127.0.0.1", CtiMain.CtiClient.Port)
-                Dim w As New IO.StreamWriter(phone.GetStream())
-                w.WriteLine("0377771234")
-                w.Flush()
-                Dim cti = WaitFor(Of Frm_Cti)()
-                Assert.NotNull(cti)
-                Assert.Equal("着信太郎", Find(Of Control)(cti, "txt_customer_name").Text)
-                cti.Close()
-            End Using
-            CtiMain.CtiClient.Close()
+        Try
+            Using form As New Frm_rireki
+                form.Show()
+                CtiMain.Rireki = form
+                CtiMain.Start(form)
+                Using phone As New Net.Sockets.TcpClient("127.0.0.1", CtiMain.CtiClient.Port)
+                    Dim w As New IO.StreamWriter(phone.GetStream())
+                    w.WriteLine("0377771234")
+                    w.Flush()
+                    Dim cti = WaitFor(Of Frm_Cti)()
+                    Assert.NotNull(cti)
+                    Assert.Equal("着信太郎", Find(Of Control)(cti, "txt_customer_name").Text)
+                    cti.Close()
+                End Using
+                CtiMain.CtiClient.Close()
 
-            Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM TelRireki WHERE num = '0377771234'")))
-            Dim sheet = Find(Of FarPoint.Win.Spread.FpSpread)(form, "FpSpread1").ActiveSheet
-            Assert.Equal("0377771234", CStr(sheet.Cells(0, 1).Value))
-            Assert.Equal("着信太郎", CStr(sheet.Cells(0, 2).Value))
-        End Using
-        cmn.cmnModule.SetIniFile("CTI", "CTI", "0")
+                Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM TelRireki WHERE num = '0377771234'")))
+                Dim sheet = Find(Of FarPoint.Win.Spread.FpSpread)(form, "FpSpread1").ActiveSheet
+                Assert.Equal("0377771234", CStr(sheet.Cells(0, 1).Value))
+                Assert.Equal("着信太郎", CStr(sheet.Cells(0, 2).Value))
+            End Using
+        Finally
+            cmn.cmnModule.SetIniFile("CTI", "CTI", "0")
+            cmn.cmnModule.SetIniFile("CTI", "port", port)
+            Db.Exec("DELETE FROM User_DenType WHERE company_cd = '001' AND username = SYSTEM_USER AND dentype = '96' AND denname = N'着信'")
+        End Try
     End Sub
 
     <Fact>

@@ -54,9 +54,9 @@ Public Class MenuTest
                                    ' The shell's own menus, opened again after ライセンス認証, stay.
                                    If Not f.Visible OrElse TypeOf f Is premium.Frm_Menu OrElse f.Text = "見積り作成" Then Continue For
                                    seen.Add(f.GetType().Name)
-                                   ' 独自問合せ番号設定 asks for the code's own password first.
+                                   ' 独自問合せ番号設定 asks for the code's own password first (an InputBox with this title).
                                    Dim box = f.Controls.OfType(Of TextBox)().FirstOrDefault()
-                                   If f.GetType().Name.Contains("InputBox") AndAlso box IsNot Nothing Then
+                                   If f.Text = "パスワードを入力してください" AndAlso box IsNot Nothing Then
                                        box.Text = "<PASSWORD>"
                                        DirectCast(f.AcceptButton, IButtonControl).PerformClick()
                                    Else
@@ -111,10 +111,19 @@ Public Class MenuTest
         Next
     End Sub
 
-    <Fact(Skip:="hassou.frm_SelectUketuke has no .resources (注文受付修正), and yoyaku.Frm_hrenraku's Load sets a DateTimePicker out of range (発送完了連絡), which under Mono takes the shell down")>
+    <Fact>
     Public Sub EachButtonOnTheMenuTabsOpensItsScreen()
         Dim ini = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "takuhai.ini")
         Dim iniText = IO.File.ReadAllText(ini)
+        ' The mail screens open on the company's season, which a user sets in 宅配管理者登録 (the month's first day); the menu
+        ' takes the company's settings only when the login has its default slip type (使用伝票設定); 入金登録 opens on one of
+        ' the company's payment methods (入金方法).
+        Dim company = CStr(Db.Scalar("SELECT TOP 1 company_cd FROM m_company ORDER BY narabi, company_cd"))
+        Dim season = Db.Scalar("SELECT season_dt FROM m_company WHERE company_cd = @p0", company)
+        Dim slip = Db.Scalar("SELECT syoki_flg FROM User_DenType WHERE company_cd = @p0 AND username = SYSTEM_USER AND dentype = '101'", company)
+        Db.Exec("UPDATE m_company SET season_dt = @p0 WHERE company_cd = @p1", New Date(Date.Today.Year, Date.Today.Month, 1), company)
+        Db.Exec("UPDATE User_DenType SET syoki_flg = '1' WHERE company_cd = @p0 AND username = SYSTEM_USER AND dentype = '101'", company)
+        Db.Exec("IF NOT EXISTS (SELECT * FROM Nyukin WHERE company_cd = @p0) INSERT INTO Nyukin (nyukin_cd, company_cd, nyukin_name) VALUES ('M37', @p0, N'振込')", company)
         Dim messages As List(Of String) = Nothing
         Dim shell As Form = Shell2010.Start(messages)
         Dim walked As New HashSet(Of String)
@@ -129,6 +138,9 @@ Public Class MenuTest
             Walk(shell, walked, failures)
         Finally
             IO.File.WriteAllText(ini, iniText)
+            Db.Exec("UPDATE m_company SET season_dt = @p0 WHERE company_cd = @p1", season, company)
+            Db.Exec("UPDATE User_DenType SET syoki_flg = @p0 WHERE company_cd = @p1 AND username = SYSTEM_USER AND dentype = '101'", slip, company)
+            Db.Exec("DELETE FROM Nyukin WHERE company_cd = @p0 AND nyukin_cd = 'M37'", company)
             If Not shell.IsDisposed Then Shell2010.Close(shell)
         End Try
 
