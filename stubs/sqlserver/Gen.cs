@@ -152,15 +152,8 @@ partial class Session
                 if (u.UnqualifiedJoinType != UnqualifiedJoinType.CrossJoin) throw new SqlError(8000, "APPLY is not supported");
                 return From(u.FirstTableReference, scope) + " CROSS JOIN " + From(u.SecondTableReference, scope);
             case JoinParenthesisTableReference p: return "(" + From(p.Join, scope) + ")";
-            case QueryDerivedTable d:
-                {
-                    var hints = new List<TT>(); var names = new List<string>();
-                    var sql = "(" + Query(d.QueryExpression, hints, names) + ")";
-                    var cols = new Dictionary<string, TT>(StringComparer.OrdinalIgnoreCase);
-                    for (int i = 0; i < names.Count; i++) if (names[i] != null && hints[i] != null) cols[names[i]] = hints[i];
-                    scope.Add((d.Alias.Value, null, cols));
-                    return sql + " AS " + Q(d.Alias.Value);
-                }
+            case QueryDerivedTable d: return Derived(d, scope, new List<string>());
+            case PivotedTableReference pv: return Pivot(pv, scope);
             case VariableTableReference v:
                 {
                     var tab = TableVar(v.Variable.Name); var alias = v.Alias?.Value ?? v.Variable.Name;
@@ -173,6 +166,48 @@ partial class Session
                 }
         }
         throw new SqlError(8000, "Unsupported table source " + t.GetType().Name);
+    }
+
+    string Derived(QueryDerivedTable d, List<(string alias, string table, Dictionary<string, TT> cols)> scope, List<string> names)
+    {
+        var hints = new List<TT>();
+        var sql = "(" + Query(d.QueryExpression, hints, names) + ")";
+        var cols = new Dictionary<string, TT>(StringComparer.OrdinalIgnoreCase);
+        for (int i = 0; i < names.Count; i++) if (names[i] != null && hints[i] != null) cols[names[i]] = hints[i];
+        scope.Add((d.Alias.Value, null, cols));
+        return sql + " AS " + Q(d.Alias.Value);
+    }
+
+    // src PIVOT (AGG(v) FOR p IN ([a], ...)): grouped by src's other columns, one AGG(CASE WHEN p = 'a' THEN v END) per listed value.
+    string Pivot(PivotedTableReference pv, List<(string alias, string table, Dictionary<string, TT> cols)> scope)
+    {
+        var inner = new List<(string alias, string table, Dictionary<string, TT> cols)>();
+        scopes.Add(inner);
+        try
+        {
+            var names = new List<string>();
+            var src = pv.TableReference is QueryDerivedTable d ? Derived(d, inner, names) : From(pv.TableReference, inner);
+            if (inner.Count != 1) throw new SqlError(8000, "Unsupported PIVOT source " + pv.TableReference.GetType().Name);
+            var types = inner[0].cols ?? Cols(inner[0].table);
+            if (pv.TableReference is not QueryDerivedTable) names = types.Keys.ToList();
+            var val = pv.ValueColumns[0]; var piv = pv.PivotColumn;
+            string vn = val.MultiPartIdentifier.Identifiers[^1].Value, pn = piv.MultiPartIdentifier.Identifiers[^1].Value;
+            var keep = names.Where(n => !string.IsNullOrEmpty(n) && !n.Equals(vn, StringComparison.OrdinalIgnoreCase) && !n.Equals(pn, StringComparison.OrdinalIgnoreCase)).ToList();
+            var agg = pv.AggregateFunctionIdentifier.Identifiers[^1].Value.ToLowerInvariant();
+            var fn = fmap.TryGetValue(agg, out var m) ? m : agg;
+            TT pt = TypeOf(piv), vt = fn == "count" ? TT.Of("int") : TypeOf(val);
+            string Match(string v) => pt?.IsDate == true ? $"{Q(pn)} = t_dt({Lit(v)})"
+                : pt?.IsNum == true && decimal.TryParse(v, System.Globalization.NumberStyles.Number, System.Globalization.CultureInfo.InvariantCulture, out _) ? $"{Q(pn)} = {v}"
+                : $"{Q(pn)} COLLATE CI = {Lit(v)}";
+            var cols = new Dictionary<string, TT>(StringComparer.OrdinalIgnoreCase);
+            foreach (var k in keep) if (types.TryGetValue(k, out var t)) cols[k] = t;
+            foreach (var c in pv.InColumns) if (vt != null) cols[c.Value] = vt;
+            var els = keep.Select(Q).Concat(pv.InColumns.Select(c => $"{fn}(CASE WHEN {Match(c.Value)} THEN {Q(vn)} END) AS {Q(c.Value)}"));
+            var sql = "(SELECT " + string.Join(", ", els) + " FROM " + src + (keep.Count > 0 ? " GROUP BY " + string.Join(", ", keep.Select(Q)) : "") + ")";
+            scope.Add((pv.Alias.Value, null, cols));
+            return sql + " AS " + Q(pv.Alias.Value);
+        }
+        finally { scopes.RemoveAt(scopes.Count - 1); }
     }
 
     public string TableVar(string name)

@@ -152,19 +152,27 @@ Public Class YoyakuPlanTest
         Company("Y64")
         PlannedLine("Y64", Date.Today.AddDays(3))
         Dim messages = Dialogs.CollectMessages()
-        ' As 予約受付入力's stock grid opens it for the 割当数 column of a product.
+        ' 予約受付入力's stock grid: the product's row below the totals, its planned day, and 割当数 opening the detail.
+        Dim customer As String = Nothing, started As Date
         Using reservation As New yoyaku.FrmReservation
             reservation.SetValue(New cls.Cls_GlovalValiable With {.gs_company = "Y64"})
-        End Using
-        Using detail As New yoyaku.FrmYoyakuDetail With {.is_syohincd = "P1", .is_syohinname = "Y64", .waiateflg = True}
-            detail.Show()
+            reservation.Show()
             Application.DoEvents()
-            Assert.Equal("CUST3", Find(Of FarPoint.Win.Spread.FpSpread)(detail, "fp_list").ActiveSheet.Cells(0, 5).Value.ToString)
-            PrintWhenShown("FrmPreview")
-            Dim started = Date.Now
-            Press(detail, "cb_print")
-            Assert.NotNull(PdfWith(started, "Y64"))
+            Dim grid = Find(Of FarPoint.Win.Spread.FpSpread)(reservation, "fp_list")
+            Assert.Equal("P1", grid.ActiveSheet.Cells(1, 1).Value.ToString)
+            Assert.Equal(2, CInt(grid.ActiveSheet.Cells(1, 4).Value))
+            Assert.Equal(2, CInt(grid.ActiveSheet.Cells(1, 5 + 3).Value))
+            Dialogs.OnNextDialog(Sub(detail)
+                                     customer = Find(Of FarPoint.Win.Spread.FpSpread)(detail, "fp_list").ActiveSheet.Cells(0, 5).Value.ToString
+                                     PrintWhenShown("FrmPreview")
+                                     started = Date.Now
+                                     Press(detail, "cb_print")
+                                     detail.Close()
+                                 End Sub)
+            DoubleClickCell(grid, 1, 4)
         End Using
+        Assert.Equal("CUST3", customer)
+        Assert.NotNull(PdfWith(started, "Y64"))
     End Sub
 
     <Fact>
@@ -183,18 +191,22 @@ Public Class YoyakuPlanTest
             Assert.Equal(GrapeCity.Win.Calendar.DayType.SetDayHoliday, cal.HolidayStyles(0).Holidays.GetTypeOfDay(newYear, Nothing))
             Dim planned = today.AddDays(3)
             Assert.Contains(GrapeCity.Win.Calendar.DayType.SetDayHoliday, {cal.HolidayStyles(1).Holidays.GetTypeOfDay(planned, Nothing), cal.HolidayStyles(2).Holidays.GetTypeOfDay(planned, Nothing)})
-        End Using
 
-        ' As the 商品別 grid opens it: 割当数 lists the planned lines (all OFF and save clears the date), 未割当数 the others (all ON sets today).
-        For Each assigned In {True, False}
-            Using detail As New yoyaku.FrmYoyakuJokyoDetail With {.is_syohincd = "P1", .is_syohinname = "Y65", .waiateflg = assigned}
-                detail.Show()
-                Application.DoEvents()
-                Press(detail, If(assigned, "cb_off", "cb_on"))
-                Press(detail, "cb_save")
-            End Using
-            If assigned Then Assert.True(IsDBNull(Db.Scalar("SELECT yotei_dt FROM Buy_detail WHERE company_cd = 'Y65'")))
-        Next
+            ' The 商品別 grid: the planned day's column, then 割当数 (all OFF and save clears the date) and 未割当数 (all ON sets today).
+            Dim grid = Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list")
+            Assert.Equal("P1", grid.ActiveSheet.Cells(1, 1).Value.ToString)
+            Dim day = Enumerable.Range(4, grid.ActiveSheet.ColumnCount - 4).First(Function(c) CDate(grid.ActiveSheet.ColumnHeader.Cells(1, c).Value) = planned)
+            Assert.Equal(2, CInt(grid.ActiveSheet.Cells(1, day).Value))
+            For Each column In {3, 2}
+                Dialogs.OnNextDialog(Sub(detail)
+                                         Press(detail, If(column = 3, "cb_off", "cb_on"))
+                                         Press(detail, "cb_save")
+                                         detail.Close()
+                                     End Sub)
+                DoubleClickCell(grid, 1, column)
+                If column = 3 Then Assert.True(IsDBNull(Db.Scalar("SELECT yotei_dt FROM Buy_detail WHERE company_cd = 'Y65'")))
+            Next
+        End Using
         Assert.Equal(today, CDate(Db.Scalar("SELECT yotei_dt FROM Buy_detail WHERE company_cd = 'Y65'")).Date)
     End Sub
 
