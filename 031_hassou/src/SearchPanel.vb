@@ -43,7 +43,7 @@ Friend Module SearchPanel
         query = query & "Buy_detail.syohin_id1, Buy_detail.syohin_name1, Buy_detail.Syohin_tanka1, Buy_detail.Syohin_su1, Buy_detail.Syohin_amount1, " & vbCrLf
         query = query & "Buy_detail.syohin_id2, Buy_detail.syohin_name2, Buy_detail.Syohin_tanka2, Buy_detail.Syohin_su2, Buy_detail.Syohin_amount2, " & vbCrLf
         query = query & "Buy_detail.syohin_id3, Buy_detail.syohin_name3, Buy_detail.Syohin_tanka3, Buy_detail.Syohin_su3, Buy_detail.Syohin_amount3, " & vbCrLf
-        query = query & "Buy_detail.hasou_dt, Buy_detail.haitatsu_kibo_dt, Buy_detail.print_su, Buy_detail.print_su_koguti, Buy_detail.KogutiDentype, Buy_detail.tekiyo_cd, " & vbCrLf
+        query = query & "Buy_detail.hasou_dt, Buy_detail.haitatsu_kibo_dt, Buy_detail.print_su, Buy_detail.print_su_koguti, dentype.dentype_koguti KogutiDentype, Buy_detail.tekiyo_cd, " & vbCrLf
         query = query & "denname den_name, Buy.seikyu_cd, Customer.Customer_name as seikyu_name " & vbCrLf
         query = query & "FROM Buy left outer join Customer on Customer.Customer_id = Buy.seikyu_cd and Customer.company_cd = Buy.company_cd, buy_detail " & vbCrLf
         query = query & " left outer join dentype on dentype.company_cd = buy_detail.company_cd and buy_detail.dentype = dentype.dentype "

@@ -8,7 +8,7 @@ Partial Public Class frm_koguti_print
     ''' 検索: order lines with a small-parcel slip under the search panel's conditions.
     ''' </summary>
     Private Sub ue_query()
-        Dim query As String = OrderLineQuery(Me, " and isnull(Buy_detail.KogutiDentype, '') <> '' ", is_custkbn, is_conkbn, DentypeList, SyohinList, SyobunList)
+        Dim query As String = OrderLineQuery(Me, " and isnull(dentype.dentype_koguti, '') <> '' ", is_custkbn, is_conkbn, DentypeList, SyohinList, SyobunList)
         If query Is Nothing Then Exit Sub
 
         Dim ds As New DataSet

@@ -527,7 +527,8 @@ namespace GrapeCity.Win.MultiRow
             {
                 ed.TextChanged -= EditorChanged;
                 base.Controls.Remove(ed);
-                ed.Dispose();
+                // The edit may end inside the editor's own key or text handling: it is disposed once that returns.
+                if (IsHandleCreated && !IsDisposed) BeginInvoke((Action)ed.Dispose); else ed.Dispose();
             }
             Invalidate();
         }
