@@ -136,6 +136,7 @@ Partial Public Class Frm_entry_nyukin
             If Not IsDBNull(r("nyukin_amount")) Then nyukinTotal += CDec(r("nyukin_amount"))
             X += 1
         Next
+        ExportSQL = CreateExportSQL()
         If X = 0 Then
             MessageBox.Show("該当するデータはありません。")
         Else

@@ -3,7 +3,7 @@ Imports Xunit
 ''' <summary>The billing screens of 040_seikyu, each as the menu (or an order screen) opens it.</summary>
 Public Class InvoiceTest
 
-    Private Shared Function Find(Of T As Control)(form As Form, name As String) As T
+    Friend Shared Function Find(Of T As Control)(form As Form, name As String) As T
         Return DirectCast(form.Controls.Find(name, True)(0), T)
     End Function
 
