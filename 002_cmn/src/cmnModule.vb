@@ -50,7 +50,6 @@ Public Module cmnModule
         StringType = 0
         strTyp = 0
         strType = 0
-        T = 0
         t_String = 0
         [Text] = 0
         toStg = 0
@@ -82,6 +81,7 @@ Public Module cmnModule
         Ｔ = 0
         ' numeric kinds: 0 when blank
         asNumeric = 2
+        T = 2
         BigInt = 2
         BitInt = 2
         BLank0_ = 2

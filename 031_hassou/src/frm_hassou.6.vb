@@ -270,8 +270,6 @@ Partial Public Class frm_hassou
             ' sent in the same encoding.
             knk.RequestEncoding = Encoding.UTF8
 
-            'リクエストURL
-            knk.Url = "https://inter-consistent2.sollatecyamato.co.jp/consistent2/cts"
             Dim stream As String = knk.provideXMLTraceService(xmldata)
 
             If Not XMLAnalyse(stream, ht) Then

@@ -307,7 +307,7 @@ Public Class Frm_b2members : Implements cls.If_plugin
             Proxy = New DrataVio.jp.co.sollatecyamato.inter_consistent2.ClientReceptionService
             Proxy.RequestEncoding = System.Text.Encoding.UTF8
 
-            Proxy.Url = "https://inter-consistent2.sollatecyamato.co.jp/consistent2/cts"
+            Proxy.Url = My.Settings.DrataVio_jp_co_sollatecyamato_inter_consistent2_ClientReceptionService
             ' The service returns XML; the credentials count as valid unless XMLAnalyse finds a
             ' recognised error code.
             sRes = Proxy.provideXMLTraceService(Receivedata())

@@ -460,7 +460,6 @@ Partial Class Frm_syohin
         Me.cb_list_print.TabStop = False
         Me.cb_list_print.Text = "一覧表印刷"
         Me.cb_list_print.UseVisualStyleBackColor = True
-        Me.cb_list_print.Visible = False
         '
         'cb_print
         '
@@ -475,7 +474,6 @@ Partial Class Frm_syohin
         Me.cb_print.TabStop = False
         Me.cb_print.Text = "バーコードラベル印刷"
         Me.cb_print.UseVisualStyleBackColor = True
-        Me.cb_print.Visible = False
         '
         'cb_detail_delete
         '

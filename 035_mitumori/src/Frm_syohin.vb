@@ -578,11 +578,54 @@ Public Class Frm_syohin
     End Sub
 
     Private Sub cb_print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_print.Click
-        Return
+        Call ue_print("BarcodeSyohin", "バーコードラベル印刷－商品")
     End Sub
 
     Private Sub cb_list_print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_list_print.Click
-        Return
+        Call ue_print("ListSyohin", "商品一覧表")
+    End Sub
+
+    '印刷（バーコードラベルは印字にチェックのある商品のみ）
+    Private Sub ue_print(ByVal list As String, ByVal title As String)
+        If fps_list.RowCount <= 0 Then
+            MessageBox.Show("印刷対象となるデータがありません")
+            Return
+        End If
+
+        DsSyohin = New DataSet
+        Dim dt As New DataTable
+        dt.Columns.Add("syohin_cd", GetType(String))
+        dt.Columns.Add("syohin_name", GetType(String))
+        dt.Columns.Add("syohin_tanka", GetType(Decimal))
+        If list = "ListSyohin" Then
+            dt.Columns.Add("syohin_kana", GetType(String))
+            dt.Columns.Add("hinsyu_name", GetType(String))
+            dt.Columns.Add("tani", GetType(String))
+            dt.Columns.Add("company_name", GetType(String))
+        End If
+        For row As Integer = 0 To fps_list.RowCount - 1
+            If list = "BarcodeSyohin" AndAlso Convert.ToBoolean(fps_list.Cells(row, 7).Value) = False Then Continue For
+            If BlankCheckValue(fps_list.Cells(row, 0).Value, TypeS.gs_string) = "" Then Continue For
+            Dim dr As DataRow = dt.NewRow
+            dr("syohin_cd") = fps_list.Cells(row, 0).Value
+            dr("syohin_name") = BlankCheckValue(fps_list.Cells(row, 1).Value, TypeS.gs_string)
+            dr("syohin_tanka") = BlankCheckValue(fps_list.Cells(row, 3).Value, TypeS.gs_long)
+            If list = "ListSyohin" Then
+                dr("syohin_kana") = BlankCheckValue(fps_list.Cells(row, 5).Value, TypeS.gs_string)
+                dr("hinsyu_name") = BlankCheckValue(fps_list.Cells(row, 15).Value, TypeS.gs_string)
+                dr("tani") = BlankCheckValue(fps_list.Cells(row, 17).Value, TypeS.gs_string)
+                dr("company_name") = BlankCheckValue(fps_list.Cells(row, 16).Value, TypeS.gs_string)
+            End If
+            dt.Rows.Add(dr)
+        Next
+        DsSyohin.Tables.Add(dt)
+
+        Dim ofv As New Frm_Preview
+        ofv.w_title = title
+        ofv.list_name = list
+        ofv.ds = DsSyohin
+        ofv.ShowDialog()
+        ofv.Dispose()
     End Sub
 
     Private Sub cb_search_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_search.Click

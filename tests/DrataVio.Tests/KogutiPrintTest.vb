@@ -69,7 +69,7 @@ Public Class KogutiPrintTest
         Next
         Dim messages = Dialogs.CollectMessages()
         Dim previews As New List(Of Form)
-        Dim texts As New List(Of String)
+        Dim started = Date.Now.AddSeconds(-1)
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form).ToList()
@@ -85,11 +85,7 @@ Public Class KogutiPrintTest
                                            Application.DoEvents()
                                            ' The margin dialog opens inside this handler: a timer of its own answers it.
                                            WhenShown("Frm_Margin", Sub(m) Press(m, "cb_ok"))
-                                           Dim pressed = Date.Now.AddSeconds(-1)
                                            Press(f, "cb_print")
-                                           ' The printer writes every job to the same file: read each before the next.
-                                           Dim pdf = Printed.PdfSince(pressed)
-                                           If pdf IsNot Nothing Then texts.Add(Printed.Text(pdf))
                                    End Select
                                Next
                            End Sub
@@ -103,7 +99,8 @@ Public Class KogutiPrintTest
         For Each denno In {"183", "186", "191", "222", "446"}
             ' The YP sheet holds only the sort number and the parcel count.
             Dim expected = If(denno = "186", "1860", "TODOKE L" & denno)
-            Assert.True(texts.Any(Function(x) x.Contains(expected)), denno)
+            ' Other programs may print meanwhile: each list's own PDF is the one holding its text.
+            Assert.True(Printed.PdfWith(started, expected) IsNot Nothing, denno)
         Next
         Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM PrintKoguti WHERE username = SYSTEM_USER")))
     End Sub

@@ -55,7 +55,7 @@ Public Class LabelPrintTest
         End Using
 
         Assert.Empty(messages)
-        Dim pdf = Printed.PdfWith(started, "530-0001")
+        Dim pdf = Printed.PdfWith(started, "YUBIN JIRO")
         Assert.NotNull(pdf)
         Dim text = Printed.Text(pdf)
         Assert.Contains("530-0001", text)

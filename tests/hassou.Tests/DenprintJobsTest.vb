@@ -20,9 +20,7 @@ Public Class DenprintJobsTest
                                    End Sub)
             Ui.OnShown("frm_PrintJoken", Sub(joken) Ui.Press(joken, "btn_next"))
             Ui.Press(form, "Button1")
-            Dim pdf = Printed.PdfSince(started)
-            Assert.NotNull(pdf)
-            Assert.Contains("DM TITLE ONE", Printed.Text(pdf))
+            Assert.NotNull(Printed.PdfWith(started, "DM TITLE ONE"))
         End Using
         Assert.Empty(messages)
         Assert.Equal("1", Db.Scalar("SELECT print_flg FROM Buy_detail WHERE company_cd = '322' AND Denno = 32201"))

@@ -100,6 +100,26 @@ Public Class CustomerTabsTest
     End Sub
 
     <Fact>
+    Public Sub CustomerPricesAreLoweredByAPercentCutDown()
+        Db.Exec("INSERT INTO m_syohin (company_cd, syohin_cd, syohin_name, tanka) VALUES ('849', 'T01', N'みかん', 333)")
+        Db.Exec("INSERT INTO m_cust_tanka (company_cd, customer_id, syohin_cd, tanka) VALUES ('849', 5, 'T01', 333)")
+        Dim messages = Dialogs.CollectMessages()
+        Using frm = OpenCustomer("849", 5)
+            Dim panel = Tab(frm, "rb_tanka", "Uct_cust_tanka1")
+            Dialogs.OnNextDialog(Sub(change)
+                                     MasterTest.Find(Of RadioButton)(change, "rb_parcent").Checked = True
+                                     MasterTest.Find(Of Control)(change, "txt_num").Text = "10"
+                                     MasterTest.Find(Of ComboBox)(change, "cmb_hasu").SelectedIndex = 1
+                                     MasterTest.Press(change, "cb_change")
+                                 End Sub)
+            MasterTest.Press(panel, "cb_change_tanka")
+            MasterTest.Press(frm, "cb_update")
+        End Using
+        ' 333 less 10% is 299.7, cut down to 299.
+        Assert.Equal(299, CInt(Db.Scalar("SELECT tanka FROM m_cust_tanka WHERE company_cd = '849' AND customer_id = 5 AND syohin_cd = 'T01'")))
+    End Sub
+
+    <Fact>
     Public Sub RecipientRosterIsPrinted()
         Dim messages = Dialogs.CollectMessages()
         Using frm = OpenCustomer("839", 7)

@@ -5,8 +5,9 @@ Public Class CustomerTest
 
     <Fact>
     Public Sub NewCustomerIsRegisteredWithTheNextNumber()
+        Db.Exec("INSERT INTO m_ctrl (ctrl_id, ctrl_number, ctrl_kbn, company_cd) VALUES ('ok', 41, 'ok', '846')")
         Dim messages = Dialogs.CollectMessages()
-        Using form = MasterTest.Open(Of kihon.Frm_search_cust)("001")
+        Using form = MasterTest.Open(Of kihon.Frm_search_cust)("846")
             Dialogs.OnNextDialog(Sub(cust)
                                      MasterTest.Find(Of Control)(cust, "txt_Customer_tel").Text = "0312345678"
                                      MasterTest.Find(Of Control)(cust, "txt_customer_name").Text = "鈴木一郎"
@@ -16,8 +17,9 @@ Public Class CustomerTest
                                  End Sub)
             MasterTest.Press(form, "cb_cust_add")
         End Using
-        Dim rows = Db.Rows("SELECT Customer_id, Customer_kana, Customer_tel FROM Customer WHERE company_cd = '001' AND Customer_name = N'鈴木一郎'")
+        Dim rows = Db.Rows("SELECT Customer_id, Customer_kana, Customer_tel FROM Customer WHERE company_cd = '846' AND Customer_name = N'鈴木一郎'")
         Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal(42, CInt(rows.Rows(0)("Customer_id")))
         Assert.Equal("0312345678", rows.Rows(0)("Customer_tel"))
     End Sub
 
@@ -77,6 +79,46 @@ Public Class CustomerTest
         Assert.Equal(1, CInt(rows.Rows(0)("Customer_id")))
         Assert.Equal("1", rows.Rows(0)("non_search_flg").ToString)
         Assert.Equal("1", rows.Rows(0)("dmejectflg").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub ListIsWrittenToExcel()
+        Db.Exec("INSERT INTO Customer (Customer_id, company_cd, Customer_name, Customer_kana, non_search_flg, send_flg) VALUES (1, '848', N'出力太郎848', N'ｼｭﾂﾘｮｸ', '0', '1')")
+        Dim file = IO.Path.Combine(Environment.CurrentDirectory, "お客様データ")
+        IO.File.Delete(file)
+        Dim messages = Dialogs.CollectMessages()
+        Using form = SearchAll("848")
+            MasterTest.Press(form, "cb_export")
+        End Using
+        Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+            Dim sheet = pkg.Workbook.Worksheets(1)
+            Assert.Contains(Enumerable.Range(1, sheet.Dimension.Columns), Function(c) CStr(sheet.Cells(2, c).Value) = "出力太郎848")
+        End Using
+        IO.File.Delete(file)
+    End Sub
+
+    <Fact>
+    Public Sub DetailedSearchFindsTheBuyersOfAProduct()
+        Db.Exec("INSERT INTO Customer (Customer_id, company_cd, Customer_name, Customer_kana, non_search_flg, send_flg) VALUES (1, '850', N'購入者', N'ｱ', '0', '1'), (2, '850', N'未購入', N'ｲ', '0', '1')")
+        Db.Exec("INSERT INTO m_syohin (company_cd, syohin_cd, syohin_name, tanka) VALUES ('850', 'Z850', N'絞込み柚子', 500)")
+        Db.Exec("INSERT INTO Buy (Denno, den_toroku_dt, Customer_id, company_cd) VALUES (1, '2024-05-10', 1, '850')")
+        Db.Exec("INSERT INTO Buy_detail (Denno, den_toroku_dt, row_no, Customer_id, syohin_id1, syohin_name1, Syohin_su1, sort_no, company_cd) VALUES (1, '2024-05-10', 1, 1, 'Z850', N'絞込み柚子', 1, 1, '850')")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = MasterTest.Open(Of kihon.Frm_search_cust)("850")
+            Dialogs.OnNextDialog(Sub(condition)
+                                     ' Purchase conditions apply to requesters (依頼主).
+                                     MasterTest.Find(Of RadioButton)(condition, "rb_irai").Checked = True
+                                     MasterTest.Find(Of RadioButton)(condition, "rb_syohin").Checked = True
+                                     Dim products = MasterTest.Find(Of CheckedListBox)(condition, "ckxlb_syohin")
+                                     products.SetItemChecked(products.Items.IndexOf("絞込み柚子"), True)
+                                     MasterTest.Press(condition, "cb_search")
+                                 End Sub)
+            Dim detail = DirectCast(form.GetType().GetProperty("toolmenu_detail", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), ToolStripMenuItem)
+            detail.PerformClick()
+            Dim sheet = MasterTest.Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list").ActiveSheet
+            Assert.Equal(1, sheet.RowCount)
+            Assert.Equal("購入者", sheet.Cells(0, 1).Value)
+        End Using
     End Sub
 
     <Fact>

@@ -130,6 +130,25 @@ Public Class MasterTest
     End Sub
 
     <Fact>
+    Public Sub ProductLabelsAndListArePrinted()
+        Db.Exec("INSERT INTO m_company (company_cd, company_name) VALUES ('845', N'商品印刷845')")
+        Db.Exec("INSERT INTO m_syohin (company_cd, syohin_cd, syohin_name, tanka, print_flg) VALUES ('845', 'L01', N'ラベル梨', 400, '1'), ('845', 'L02', N'印字なし柿', 300, '0')")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = Open(Of kihon.Frm_syohin)("845")
+            Dim started = Date.Now
+            Printed.PrintFromPreview()
+            Press(form, "cb_print")
+            Dim labels = Printed.PdfText(started, "ラベル梨")
+            Assert.NotNull(labels)
+            Assert.DoesNotContain("印字なし柿", labels)
+            started = Date.Now
+            Printed.PrintFromPreview()
+            Press(form, "cb_list_print")
+            Assert.Contains("印字なし柿", Printed.PdfText(started, "商品印刷845"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CustomersAreTakenOutOfTheSearch()
         Db.Exec("INSERT INTO Customer (Customer_id, company_cd, Customer_name, Customer_kana, non_search_flg) VALUES (1, '827', N'山田', N'ﾔﾏﾀﾞ', '0'), (2, '827', N'佐藤', N'ｻﾄｳ', '0')")
         Dim messages = Dialogs.CollectMessages()
@@ -138,6 +157,24 @@ Public Class MasterTest
             Press(form, "cb_update")
         End Using
         Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM Customer WHERE company_cd = '827' AND non_search_flg = '1'")))
+    End Sub
+
+    <Fact>
+    Public Sub FeeTableIsLookedUpBySlipTypeGroupAndWeight()
+        Db.Exec("INSERT INTO DenType (dentype, denname, hyoji_flg, denflg, sort_no, company_cd) VALUES ('K1', N'宅急便', '1', '1', 1, '847'), ('K2', N'ゆうパック', '1', '1', 2, '847')")
+        Db.Exec("INSERT INTO m_ken_soryo (company_cd, dentype, soryo_group, juryo, ken_id, soryo) VALUES ('847', 'K1', 'A', 2, 13, 1200), ('847', 'K1', 'A', 5, 13, 1500), ('847', 'K2', 'A', 2, 13, 900)")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = Open(Of kihon.Frm_ken_soryo)("847")
+            Dim sheet = Find(Of FpSpread)(form, "fp_list").ActiveSheet
+            Find(Of ComboBox)(form, "cbo_group").SelectedItem = "A"
+            Find(Of ComboBox)(form, "cbo_juryo").SelectedItem = "5.0"
+            Assert.Equal(1, sheet.RowCount)
+            Assert.Equal("東京都", CStr(sheet.Cells(0, 0).Value))
+            Assert.Equal(1500, CInt(sheet.Cells(0, 3).Value))
+            Find(Of ComboBox)(form, "cbo_juryo").SelectedItem = "2.0"
+            Find(Of ComboBox)(form, "cbo_dentype").SelectedIndex = 1
+            Assert.Equal(900, CInt(sheet.Cells(0, 3).Value))
+        End Using
     End Sub
 
     <Fact>

@@ -29,6 +29,21 @@ Public Module Printed
                                  End Sub)
     End Sub
 
+    ''' <summary>The text of the PDF written since the moment given that holds the expected text (other programs print at the same time).</summary>
+    Public Function PdfText(since As Date, expected As String) As String
+        Dim dir = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        For i = 1 To 60
+            For Each f In IO.Directory.GetFiles(dir, "*.pdf").Where(Function(x) IO.File.GetLastWriteTime(x) >= since)
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & f & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim text = p.StandardOutput.ReadToEnd()
+                p.WaitForExit()
+                If text.Contains(expected) Then Return text
+            Next
+            Threading.Thread.Sleep(500)
+        Next
+        Return Nothing
+    End Function
+
     Public Function NewestPdf(since As Date) As String
         Dim dirs = {IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "/var/spool/cups-pdf/ANONYMOUS"}
         For i = 1 To 300

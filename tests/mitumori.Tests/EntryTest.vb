@@ -41,6 +41,8 @@ Public Class EntryTest
         EstimateTest.Company("856")
         Db.Exec("UPDATE Customer SET tax_kbn = '0', hasusyori_kbn = '1', non_search_flg = '0', Customer_kana = N'ﾔﾏﾀﾞ' WHERE company_cd = '856'")
         Db.Exec("INSERT INTO m_syohin (company_cd, syohin_cd, syohin_name, tanka) VALUES ('856', 'P1', N'りんご', 333)")
+        ' Estimate numbers follow the company's counter.
+        Db.Exec("INSERT INTO m_ctrl (ctrl_id, ctrl_number, ctrl_kbn, company_cd) VALUES ('mi', 41, 'mi', '856')")
         Dim messages = Dialogs.CollectMessages()
         Using frm = Open(Of mitumori.Frm_mitumori)("856")
             WhenShown("FrmLookupCust", Sub(lookup)
@@ -59,10 +61,54 @@ Public Class EntryTest
         End Using
         Dim h = Db.Rows("SELECT mitumori_no, kenmei, tax FROM t_mitumori_h WHERE company_cd = '856'")
         Assert.Equal(1, h.Rows.Count)
-        Assert.Equal(1, CInt(h.Rows(0)("mitumori_no")))
+        Assert.Equal(42, CInt(h.Rows(0)("mitumori_no")))
+        Assert.Equal(42, CInt(Db.Scalar("SELECT ctrl_number FROM m_ctrl WHERE company_cd = '856' AND ctrl_id = 'mi'")))
         ' 3 x 333 = 999; 10% is 99.9, cut down to 99 by the customer's rounding.
         Assert.Equal(99, CInt(h.Rows(0)("tax")))
         Assert.Equal(999, CInt(Db.Scalar("SELECT amount FROM t_mitumori_d WHERE company_cd = '856' AND syohin_cd = 'P1'")))
+    End Sub
+
+    <Fact>
+    Public Sub NewCustomerMadeFromTheEstimateIsChosen()
+        EstimateTest.Company("872")
+        Db.Exec("INSERT INTO m_ctrl (ctrl_id, ctrl_number, ctrl_kbn, company_cd) VALUES ('ok', 41, 'ok', '872')")
+        Dim messages = Dialogs.CollectMessages()
+        Using frm = Open(Of mitumori.Frm_mitumori)("872")
+            Dialogs.OnNextDialog(Sub(cust)
+                                     EstimateTest.Find(Of Control)(cust, "txt_Customer_tel").Text = "0398765432"
+                                     EstimateTest.Find(Of Control)(cust, "txt_customer_name").Text = "見積新客"
+                                     EstimateTest.Find(Of Control)(cust, "txt_Customer_kana").Text = "ﾐﾂﾓﾘ"
+                                     Press(cust, "cb_update")
+                                     cust.Close()
+                                 End Sub)
+            Press(frm, "GcButton1")
+            Assert.Equal("42", EstimateTest.Find(Of Control)(frm, "lbl_cust_cd").Text.TrimStart("0"c))
+        End Using
+        Assert.Equal("見積新客", Db.Scalar("SELECT Customer_name FROM Customer WHERE company_cd = '872' AND Customer_id = 42").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub EstimateIsEditedAndDeleted()
+        EstimateTest.Company("875")
+        EstimateTest.Estimate("875", 2, New Date(2024, 3, 1, 9, 0, 0), 500)
+        Db.Exec("UPDATE t_mitumori_h SET teisyutu_dt = reg_dt, yukoukigen = reg_dt WHERE company_cd = '875'")
+        Dim messages = Dialogs.CollectMessages()
+        Dim pick = Sub(search As Form)
+                       Dim list = EstimateTest.Find(Of DataGridView)(search, "dgv_list")
+                       list.CurrentCell = list.Rows(0).Cells(0)
+                       Press(search, "cb_ok")
+                   End Sub
+        Using frm = Open(Of mitumori.Frm_mitumori)("875")
+            WhenShown("Frm_search_mitumori", pick)
+            Press(frm, "cb_query")
+            EstimateTest.Find(Of Control)(frm, "txt_kenmei").Text = "改訂見積"
+            Press(frm, "cb_update")
+            Assert.Equal("改訂見積", Db.Scalar("SELECT kenmei FROM t_mitumori_h WHERE company_cd = '875' AND mitumori_no = 2").ToString)
+            WhenShown("Frm_search_mitumori", pick)
+            Press(frm, "cb_query")
+            Press(frm, "cb_delete")
+        End Using
+        Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM t_mitumori_h WHERE company_cd = '875'")))
     End Sub
 
     <Fact>
@@ -72,6 +118,7 @@ Public Class EntryTest
         EstimateTest.Estimate("857", 4, regdt, 1500, 500)
         Db.Exec("INSERT INTO Nyukin (nyukin_cd, company_cd, nyukin_name) VALUES ('01', '857', N'月末締め翌月末払い')")
         Db.Exec("UPDATE t_mitumori_h SET siharaijouken = '01' WHERE company_cd = '857'")
+        Db.Exec("INSERT INTO m_ctrl (ctrl_id, ctrl_number, ctrl_kbn, company_cd) VALUES ('ju', 7, 'ju', '857')")
         Dim messages = Dialogs.CollectMessages()
         Using frm = Open(Of mitumori.Frm_jutyu)("857")
             WhenShown("Frm_search_mitumori", Sub(search)
@@ -85,6 +132,7 @@ Public Class EntryTest
         Dim h = Db.Rows("SELECT jutyu_no, mitumori_no, seikyu_print_flg FROM t_jutyu_h WHERE company_cd = '857'")
         Assert.Equal(1, h.Rows.Count)
         Assert.Equal(4, CInt(h.Rows(0)("mitumori_no")))
+        Assert.Equal(8, CInt(h.Rows(0)("jutyu_no")))
         Assert.Equal(2000, CInt(Db.Scalar("SELECT SUM(amount) FROM t_jutyu_d WHERE company_cd = '857'")))
         Using list = Open(Of mitumori.Frm_miseikyu_itiran)("857")
             Dim sheet = EstimateTest.Find(Of FpSpread)(list, "fp_list").ActiveSheet

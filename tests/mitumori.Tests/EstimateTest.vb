@@ -65,6 +65,50 @@ Public Class EstimateTest
     End Sub
 
     <Fact>
+    Public Sub EstimateListPrintsTheChosenEstimate()
+        Company("871")
+        Estimate("871", 3, New Date(2024, 4, 3, 9, 0, 0), 700)
+        Estimate("871", 5, New Date(2024, 4, 5, 9, 0, 0), 900)
+        Dim messages = Dialogs.CollectMessages()
+        Dim rows As Integer = -1
+        Dim started As Date
+        Using frm = EntryTest.Open(Of mitumori.Frm_mitumori_itiran)("871")
+            Dim grid = Find(Of DataGridView)(frm, "dgv_list")
+            Assert.Equal(2, grid.Rows.Count)
+            grid.CurrentCell = grid.Rows(1).Cells(0)
+            EntryTest.WhenShown("Frm_Preview", Sub(preview)
+                                                   rows = DirectCast(preview, mitumori.Frm_Preview).ds.Mitumorisyo.Rows.Count
+                                                   EntryTest.Press(preview, "cb_print")
+                                                   preview.Close()
+                                               End Sub)
+            started = Date.Now
+            EntryTest.Press(frm, "cb_print")
+        End Using
+        Assert.Equal(1, rows)
+        ' The chosen estimate is number 3, of 700.
+        Dim text = PdfWith(started, "見積書")
+        Assert.NotNull(text)
+        Assert.Contains("700", text)
+        Assert.DoesNotContain("900", text)
+        Assert.Empty(messages)
+    End Sub
+
+    ''' <summary>The text of the PDF printed since the moment given that holds the expected text (other programs print at the same time).</summary>
+    Friend Shared Function PdfWith(started As Date, expected As String) As String
+        Dim dir = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        For i = 1 To 60
+            For Each f In IO.Directory.GetFiles(dir, "*.pdf").Where(Function(x) IO.File.GetLastWriteTime(x) >= started)
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & f & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim text = p.StandardOutput.ReadToEnd()
+                p.WaitForExit()
+                If text.Contains(expected) Then Return text
+            Next
+            Threading.Thread.Sleep(500)
+        Next
+        Return Nothing
+    End Function
+
+    <Fact>
     Public Sub SearchHandsBackTheChosenEstimate()
         Company("852")
         Estimate("852", 7, New Date(2024, 5, 2, 9, 0, 0), 100)

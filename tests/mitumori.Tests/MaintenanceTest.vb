@@ -38,6 +38,25 @@ Public Class MaintenanceTest
     End Sub
 
     <Fact>
+    Public Sub ChosenCompanyIsTheOneTheScreensOpen()
+        EstimateTest.Company("874")
+        Dim messages = Dialogs.CollectMessages()
+        Dialogs.CloseWhenShown("Frm_ninsyo")
+        Dim shown As String = Nothing
+        Using menu As New mitumori.Frm_menu
+            menu.Show()
+            Application.DoEvents()
+            DirectCast(menu.Controls.Find("cbo_company", True)(0), ComboBox).SelectedItem = "見積商会874"
+            Dialogs.OnNextDialog(Sub(company)
+                                     shown = company.Controls.Find("txt_company_name", True)(0).Text
+                                     company.Close()
+                                 End Sub)
+            PressOnItsTab(menu, "cb_com")
+        End Using
+        Assert.Equal("見積商会874", shown)
+    End Sub
+
+    <Fact>
     Public Sub DatabaseIsCompacted()
         ProgramSettings.PointAtTestDatabase("mitumori", "TAKUHAI2008ConnectionString")
         Dim messages = Dialogs.CollectMessages()

@@ -58,6 +58,34 @@ Public Class NayoseTest
     End Sub
 
     <Fact>
+    Public Sub MergeKeepsOneLinkToARecipientBothHad()
+        For Each c In {(1, "0311116666"), (2, "0311117777")}
+            Db.Exec("INSERT INTO Customer (company_cd, Customer_id, Customer_name, Customer_kana, Customer_tel, send_flg) VALUES ('873', @p0, N'渡辺五郎', N'ﾜﾀﾅﾍﾞｺﾞﾛｳ', @p1, '1')", c.Item1, c.Item2)
+        Next
+        Db.Exec("INSERT INTO Customer (company_cd, Customer_id, Customer_name, receive_flg) VALUES ('873', 9, N'共通の届け先', '1'), ('873', 10, N'片方の届け先', '1')")
+        Db.Exec("INSERT INTO Combination (Irainin_id, Todoke_id, company_cd) VALUES (1, 9, '873'), (2, 9, '873'), (2, 10, '873')")
+        Dim messages = Dialogs.CollectMessages()
+        Dim glovals As Object = New cls.Cls_GlovalValiable With {.gs_company = "873"}
+        Using frm As New nayose.Frm_nayose
+            frm.SetValue(glovals)
+            frm.Show()
+            Application.DoEvents()
+            DirectCast(frm.Controls.Find("chb_simei", True)(0), CheckBox).Checked = True
+            DirectCast(frm.Controls.Find("btnSearch", True)(0), Button).PerformClick()
+            Dialogs.OnNextDialog(Sub(detail)
+                                     DirectCast(detail.Controls.Find("cb_exe", True)(0), Button).PerformClick()
+                                     detail.Close()
+                                 End Sub)
+            Dim grid = DirectCast(frm.Controls.Find("FpSpread1", True)(0), FarPoint.Win.Spread.FpSpread)
+            grid.ActiveSheet.SetActiveCell(0, 0)
+            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Space)})
+        End Using
+        Dim kept = CInt(Db.Scalar("SELECT Customer_id FROM Customer WHERE company_cd = '873' AND Customer_name = N'渡辺五郎'"))
+        Dim todoke = Db.Rows("SELECT Todoke_id FROM Combination WHERE company_cd = '873' AND Irainin_id = @p0 ORDER BY Todoke_id", kept)
+        Assert.Equal({9, 10}, todoke.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
+    End Sub
+
+    <Fact>
     Public Sub MemosOfTheGroupAreKeptOnMerge()
         For Each c In {(1, "0311114444", "古い住所"), (2, "0311115555", "贈答多し")}
             Db.Exec("INSERT INTO Customer (company_cd, Customer_id, Customer_name, Customer_kana, Customer_tel, send_flg, Cust_memo) VALUES ('868', @p0, N'田中一郎', N'ﾀﾅｶｲﾁﾛｳ', @p1, '1', @p2)", c.Item1, c.Item2, c.Item3)
