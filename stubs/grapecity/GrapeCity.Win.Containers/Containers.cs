@@ -109,6 +109,18 @@ namespace GrapeCity.Win.Containers
             }
         }
 
+        // Mono leaves a page that was squeezed to no size unmapped when it grows again: show it anew.
+        bool squeezed;
+        protected override void OnSizeChanged(EventArgs e)
+        {
+            base.OnSizeChanged(e);
+            var t = SelectedTab;
+            if (t == null) return;
+            bool now = t.Width <= 0 || t.Height <= 0;
+            if (squeezed && !now && t.Visible) { t.Hide(); t.Show(); }
+            squeezed = now;
+        }
+
         protected override void OnCreateControl()
         {
             base.OnCreateControl();
