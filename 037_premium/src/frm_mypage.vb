@@ -16,35 +16,43 @@ Public Class frm_mypage
 
     Public kbn As openkbn = openkbn.hikaku
 
+    Private hikaku As ElleLix.uc_hatuiku_hikaku
+    Private page As Plugin.ISidePlugin
+
     Public Sub New()
         Me.Size = New Size(1024, 740)
         Me.StartPosition = FormStartPosition.CenterParent
     End Sub
 
     Private Sub frm_mypage_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-        Dim uc As Control
         Select Case kbn
             Case openkbn.hikaku
                 Me.Text = "発育比較"
-                uc = New ElleLix.uc_hatuiku_hikaku
+                hikaku = New ElleLix.uc_hatuiku_hikaku With {.Dock = DockStyle.Fill}
+                Me.Controls.Add(hikaku)
+                hikaku.retrieve()
+                Exit Sub
             Case openkbn.design_info
-                uc = PageOf(New Cls_takuhai.uc_theme)
+                page = New Cls_takuhai.uc_theme
             Case openkbn.nissi_info
-                uc = PageOf(New Cls_takuhai.uc_nissi)
+                page = New Cls_takuhai.uc_nissi
             Case openkbn.info_info
-                uc = PageOf(New Cls_takuhai.uc_info)
+                page = New Cls_takuhai.uc_info
             Case openkbn.event_info
-                uc = PageOf(New Cls_takuhai.uc_event)
+                page = New Cls_takuhai.uc_event
             Case Else
-                uc = PageOf(New ElleLix.uc_company)
+                page = New ElleLix.uc_company
         End Select
+        Me.Text = page.GetButtonName
+        Dim uc As Control = CType(page.GetControl, Control)
         uc.Dock = DockStyle.Fill
         Me.Controls.Add(uc)
+        page.Retrieve()
     End Sub
 
-    Private Function PageOf(ByVal p As Plugin.ISidePlugin) As Control
-        Me.Text = p.GetButtonName
-        Return CType(p.GetControl, Control)
-    End Function
+    Private Sub frm_mypage_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        If hikaku IsNot Nothing Then hikaku.Oclose()
+        If page IsNot Nothing Then page.OClose()
+    End Sub
 
 End Class

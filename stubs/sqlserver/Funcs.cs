@@ -10,7 +10,7 @@ static class Fn
     public const string DtFmt = "yyyy-MM-dd HH:mm:ss.fff";
     static readonly string[] DateForms = {
         "yyyy-MM-dd HH:mm:ss.FFFFFFF", "yyyy-MM-dd HH:mm:ss", "yyyy-MM-dd HH:mm", "yyyy-MM-dd", "yyyy-MM-ddTHH:mm:ss.FFFFFFF", "yyyy-MM-ddTHH:mm:ss",
-        "yyyy/M/d H:m:s.FFFFFFF", "yyyy/M/d H:m:s", "yyyy/M/d H:m", "yyyy/M/d", "yyyy-M-d H:m:s", "yyyy-M-d", "yyyyMMdd", "yyyyMMdd H:m:s", "yyyy/M", "yyyy-M",
+        "yyyy/M/d H:m:s.FFFFFFF", "yyyy/M/d H:m:s:FFF", "yyyy/M/d H:m:s", "yyyy/M/d H:m", "yyyy/M/d", "yyyy-M-d H:m:s", "yyyy-M-d", "yyyyMMdd", "yyyyMMdd H:m:s", "yyyy/M", "yyyy-M",
         "M/d/yyyy H:m:s", "M/d/yyyy", "yyyy.M.d", "yyyy年M月d日", "H:m:s", "H:m" };
 
     public static DateTime? ToDate(object v)

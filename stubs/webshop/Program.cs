@@ -1,4 +1,4 @@
-// Stand-in for the web shop's PHP endpoints: get*.php answer from <data>/<name>.xml, upd*.php keep what is posted under <data>/<name>/ and answer ids.
+// Stand-in for the web shop's PHP endpoints: get*.php answer from <data>/<name>.xml, upd*.php (and a get*.php given another kbn) keep what is posted under <data>/<name>/<kbn>.xml and answer ids.
 using System;
 using System.Collections.Specialized;
 using System.IO;
@@ -52,12 +52,12 @@ class Program
             return SaveImages(name, req.ContentType, body);
         NameValueCollection f = HttpUtility.ParseQueryString(Encoding.ASCII.GetString(body), Encoding.UTF8);
         if (f["log"] != user || f["pwd"] != pass) throw new UnauthorizedAccessException();
-        if (name.StartsWith("get"))
+        string kbn = f["kbn"] ?? "";
+        if (name.StartsWith("get") && (kbn == "" || kbn == name))
         {
             string file = Path.Combine(data, name + ".xml");
             return File.Exists(file) ? File.ReadAllText(file) : "<items></items>";
         }
-        string kbn = f["kbn"] ?? "";
         string dir = Path.Combine(data, name);
         Directory.CreateDirectory(dir);
         File.WriteAllText(Path.Combine(dir, kbn + ".xml"), f["xml"] ?? "");

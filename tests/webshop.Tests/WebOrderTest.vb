@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>The web shop link (Cls_takuhai) against the shop stand-in, reached through WebTakuhai.ini.</summary>
-Public Class WebOrderTest
+Partial Public Class WebOrderTest
     Implements IDisposable
 
     Private server As Process
@@ -77,7 +77,7 @@ Public Class WebOrderTest
         Assert.False(m.SearchKeySyohin(TakuhaiIni, "0000999999", "001"))
     End Sub
 
-    Private Shared Function Find(Of T As Control)(form As Form, name As String) As T
+    Private Shared Function Find(Of T As Control)(form As Control, name As String) As T
         Return DirectCast(form.Controls.Find(name, True)(0), T)
     End Function
 

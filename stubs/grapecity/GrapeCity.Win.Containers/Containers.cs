@@ -317,7 +317,7 @@ namespace GrapeCity.Win.Containers
     }
 
     // A group box holding radio button items.
-    public class GcRadioGroupBox : GroupBox
+    public class GcRadioGroupBox : GroupBox, ISupportInitialize
     {
         public GcRadioGroupBox() { Items = new RadioButtonItemCollection(this); }
         public RadioButtonItemCollection Items { get; }
@@ -328,5 +328,7 @@ namespace GrapeCity.Win.Containers
             get => Items.FirstOrDefault(i => i.Checked);
             set { if (value != null) value.Checked = true; }
         }
+        public void BeginInit() { }
+        public void EndInit() { }
     }
 }
