@@ -1,6 +1,8 @@
 # Shared by start.sh and test.sh: the SQL Server stand-in and the database the programs use.
 ROOT="$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)"
 export MONO_IOMAP=all
+# Mono plays system sounds through ALSA, and with no sound card its player spins at full CPU: a null device takes them.
+if [ ! -e /proc/asound/cards ] && [ -z "$ALSA_CONFIG_PATH" ]; then export ALSA_CONFIG_PATH="$ROOT/tools/asound.conf"; fi
 
 # sqlserver_up PORT DATA: starts the SQL Server stand-in on 127.0.0.1:PORT unless it is listening already.
 sqlserver_up() {

@@ -53,4 +53,41 @@ Public Class HassouTest
         Assert.Equal(day, CDate(Db.Scalar("SELECT hasou_dt FROM Buy_detail WHERE company_cd = '325'")))
     End Sub
 
+    <Fact>
+    Public Sub YamatoServiceWorkDateBecomesTheShipDate()
+        SlipPrintTest.Order("371", 37101, "101", "YAMATO TODOKE")
+        Db.Exec("UPDATE m_company SET b2members_id = '037100000001', b2members_eda = '01', b2members_pass = 'kuroneko' WHERE company_cd = '371'")
+        Db.Exec("UPDATE User_DenType SET gyosya_cd = '1' WHERE company_cd = '371'")
+        Db.Exec("INSERT INTO Print_status (Denno, Den_toiawase, den_toroku_dt, row_no, company_cd) VALUES (37101, '371000000012', @p0, 1, '371')", Date.Today)
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim port = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        Dim data = IO.Path.Combine(IO.Path.GetTempPath(), "yamato" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(data)
+        IO.File.WriteAllText(IO.Path.Combine(data, "members.txt"), "037100000001" & vbTab & "01" & vbTab & "kuroneko" & vbLf)
+        Dim shipped = Date.Today.AddDays(-1)
+        IO.File.WriteAllText(IO.Path.Combine(data, "parcels.txt"), "371000000012" & vbTab & "配達完了" & vbTab & shipped.ToString("MMdd") & vbLf)
+        Dim server = Process.Start(New ProcessStartInfo("dotnet", String.Format("""{0}"" --port {1} --data ""{2}""", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "yamato", "yamato.dll"), port, data)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim settings = DirectCast(Reflection.Assembly.Load("DrataVio").GetType("DrataVio.My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+        Dim url = settings("DrataVio_jp_co_sollatecyamato_inter_consistent2_ClientReceptionService")
+        Try
+            server.StandardOutput.ReadLine()
+            settings("DrataVio_jp_co_sollatecyamato_inter_consistent2_ClientReceptionService") = "http://127.0.0.1:" & port & "/consistent2/cts"
+            Dim messages = Dialogs.CollectMessages()
+            Using form = Open("371")
+                Assert.True(Ui.Find(Of Button)(form, "cb_sollatec").Visible)
+                Ui.Press(form, "cb_sollatec")
+            End Using
+            Assert.Empty(messages)
+        Finally
+            settings("DrataVio_jp_co_sollatecyamato_inter_consistent2_ClientReceptionService") = url
+            server.Kill()
+            server.WaitForExit()
+            server.Dispose()
+            IO.Directory.Delete(data, True)
+        End Try
+        Assert.Equal(shipped, CDate(Db.Scalar("SELECT hasou_dt FROM Buy_detail WHERE company_cd = '371'")))
+    End Sub
+
 End Class
