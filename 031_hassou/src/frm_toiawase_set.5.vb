@@ -432,7 +432,7 @@ Partial Public Class frm_toiawase_set
         'クロネコインポート
         If Frm_PrintDenpyo_import.kuronko_file <> "" And Frm_PrintDenpyo_import.sollatec_import = True Then
 
-            ' Sollatec rows only set the grid's ship date. The database is not updated.
+            ' B2 rows only put their tracking number (field 3) into the grid, and 保存 writes it.
             str_array = New ArrayList
 
             If ue_CSVImport(str_array, Frm_PrintDenpyo_import.kuronko_file) = False Then Exit Sub

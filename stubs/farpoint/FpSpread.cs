@@ -750,7 +750,7 @@ namespace FarPoint.Win.Spread
         }
 
         public void EndEdit() => EndEdit(true);
-        internal void EndEdit(bool commit)
+        internal void EndEdit(bool commit, bool refocus = true)
         {
             if (editor == null || inEdit) return;
             inEdit = true;
@@ -777,7 +777,7 @@ namespace FarPoint.Win.Spread
                 EditModeOff?.Invoke(this, EventArgs.Empty);
                 editor = null;
                 ed.Leave -= EditorLeave;
-                bool hadFocus = ed.Focused;
+                bool hadFocus = refocus && ed.Focused;
                 Controls.Remove(ed);
                 if (hadFocus) Focus();
                 BeginInvoke((Action)ed.Dispose);
@@ -788,7 +788,8 @@ namespace FarPoint.Win.Spread
 
         void EditorLeave(object sender, EventArgs e)
         {
-            if (sender == editor && !Focused) EndEdit(true);
+            // The focus is on its way to another control: the editor closes without taking it back.
+            if (sender == editor && !Focused) EndEdit(true, false);
         }
 
         // Keys in the editor: the code's own handlers run first (base.OnKeyDown), then the grid's move.
