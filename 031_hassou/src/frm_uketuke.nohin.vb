@@ -54,8 +54,15 @@ Partial Public Class frm_uketuke
 
         Dim dendt As String = Convert.ToDateTime(txt_uke_dt.Text).ToString("yyyy/MM/dd")
         Dim ds As New DataSet
-        Dim sql As String = "SELECT row_no FROM Buy_detail WHERE company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "' AND Denno = " & Convert.ToInt64(txt_no.Text) & " AND den_toroku_dt = '" & dendt & "' ORDER BY sort_no, row_no"
-        If cmn.modMSSSql.MySqlSelect(sql, ds, True) = False Then Exit Sub
+        Dim con As New System.Data.OleDb.OleDbConnection
+        If cmn.modMSSSql.MSSSqlConnect(con, True) = False Then Exit Sub
+        Using da As New System.Data.OleDb.OleDbDataAdapter("SELECT row_no FROM Buy_detail WHERE company_cd = ? AND Denno = ? AND den_toroku_dt = ? ORDER BY sort_no, row_no", con)
+            da.SelectCommand.Parameters.AddWithValue("@company_cd", ClsGloval.gs_company)
+            da.SelectCommand.Parameters.AddWithValue("@denno", Convert.ToInt64(txt_no.Text))
+            da.SelectCommand.Parameters.AddWithValue("@den_toroku_dt", dendt)
+            da.Fill(ds)
+        End Using
+        con.Dispose()
 
         For Each dr As DataRow In ds.Tables(0).Rows
             Dim cls_buy As New Cls_Tyumon

@@ -38,6 +38,17 @@ Friend Module Ui
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Clicks a button cell of a MultiRow grid's column footer (drawn below the last row) with the mouse.</summary>
+    Sub ClickFooter(grid As GcMultiRow, cell As String)
+        Dim last = grid.RowCount - 1
+        Dim first = grid.Rows(last).Cells(0)
+        Dim top = grid.GetCellDisplayRectangle(last, 0).Y - first.Bounds.Y + grid.Template.Row.Height
+        Dim b = grid.ColumnFooters(0).Cells(cell).Bounds
+        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+            Invoke(grid, {New MouseEventArgs(MouseButtons.Left, 1, grid.GetCellDisplayRectangle(last, 0).X - first.Bounds.X + b.X + b.Width \ 2, top + b.Y + b.Height \ 2, 0)})
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>Clicks a cell of a spread with the mouse (a button cell raises ButtonClicked).</summary>
     Sub ClickCell(spread As FarPoint.Win.Spread.FpSpread, row As Integer, col As Integer)
         Dim r = spread.GetCellRectangle(0, 0, row, col)

@@ -193,6 +193,106 @@ Public Class UketukeTest
                                                                  End Sub, paid:=True)
     End Sub
 
+    ''' <summary>F12 送り状印刷: after the condition dialog the slips of the order's lines go to the printer and the lines are marked printed.</summary>
+    <Fact>
+    Public Sub SlipsOfTheOrderArePrintedAndMarked()
+        TwoLineOrder("340", "SECOND TODOKE")
+        Db.Exec("UPDATE Buy_detail SET Customer_zip = '5300340' WHERE company_cd = '340'")
+        Db.Exec("UPDATE User_DenType SET syoki_flg = '1', left_margin = 0, top_margin = 0, default_printer = 'PDF', prtname = 'A4' WHERE company_cd = '340'")
+        Db.Exec("DELETE FROM m_company WHERE company_cd = '340'")
+        Db.Exec("INSERT INTO m_company (company_cd, company_name, daihyo_name, company_zip, company_add1, company_tel) VALUES ('340', N'テスト商店', N'代表', '1000001', N'東京都千代田区', '03-0000-0000')")
+        Dim messages = Dialogs.CollectMessages()
+        Dim started = Date.Now.AddSeconds(-1)
+        Using form = OpenThroughSelector("340")
+            Ui.OnShown("frm_PrintJoken", Sub(joken) Ui.Press(joken, "btn_next"))
+            Ui.Press(form, "cb_print")
+        End Using
+        Assert.True(Printed.PdfWith(started, "530-0340") IsNot Nothing, String.Join(" | ", messages))
+        Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM Buy_detail WHERE company_cd = '340' AND print_flg = '1' AND print_dt IS NOT NULL")))
+    End Sub
+
+    ''' <summary>商品別合計数量 (a footer button of the lines): the quantities and amounts of each product over all lines.</summary>
+    <Fact>
+    Public Sub ProductTotalsSumTheLines()
+        TwoLineOrder("343", "SECOND TODOKE")
+        Dim messages = Dialogs.CollectMessages()
+        Dim shown As New List(Of String)
+        Using form = OpenThroughSelector("343")
+            Ui.OnShown("Frm_uketuke_Total", Sub(total)
+                                                Dim sheet = Ui.Find(Of FpSpread)(total, "fp_list").ActiveSheet
+                                                For c = 0 To 4
+                                                    shown.Add(CStr(sheet.Cells(0, c).Value))
+                                                Next
+                                                total.Close()
+                                            End Sub)
+            Ui.ClickFooter(Ui.Find(Of GcMultiRow)(form, "Uc_detail1"), "cb_gokeisu")
+        End Using
+        Assert.Equal({"A1", "りんご", "1200", "3", "3600"}, shown)
+    End Sub
+
+    ''' <summary>一覧検索 (FrmLookupUketukeEntry) as 037 opens it after the selector, with the company's orders of the season listed.</summary>
+    Private Function SearchList(company As String, todoke As String) As hassou.FrmLookupUketukeEntry
+        TwoLineOrder(company, todoke)
+        Db.Exec("DELETE FROM m_company WHERE company_cd = @p0", company)
+        Db.Exec("INSERT INTO m_company (company_cd, company_name) VALUES (@p0, N'テスト商店')", company)
+        Dim form As New hassou.FrmLookupUketukeEntry
+        form.SetValue(Ui.Glovals(company))
+        form.WindowState = FormWindowState.Maximized
+        form.Show()
+        Application.DoEvents()
+        Ui.Press(form, "cb_search")
+        Return form
+    End Function
+
+    <Fact>
+    Public Sub SearchListsEachLineAndItsButtonOpensTheOrder()
+        Dim messages = Dialogs.CollectMessages()
+        Dim opened As String = Nothing
+        Using form = SearchList("344", "SL344")
+            Dim spread = Ui.Find(Of FpSpread)(form, "fp_list")
+            Assert.Equal(2, spread.ActiveSheet.RowCount)
+            Assert.Contains("SL344", Enumerable.Range(0, 2).Select(Function(r) CStr(spread.ActiveSheet.Cells(r, 6).Value)))
+            Ui.OnShown("frm_uketuke", Sub(order)
+                                          opened = Ui.Find(Of Control)(order, "txt_no").Text
+                                          order.Close()
+                                      End Sub)
+            Ui.ClickCell(spread, 0, 0)
+        End Using
+        Assert.Equal(CLng(Db.Scalar("SELECT Denno FROM Buy WHERE company_cd = '344'")), CLng(opened))
+    End Sub
+
+    <Fact>
+    Public Sub SearchedOrdersArePrintedAsAList()
+        Dim messages = Dialogs.CollectMessages()
+        Dim started = Date.Now.AddSeconds(-1)
+        Using form = SearchList("345", "LT345")
+            Ui.OnShown("FrmListPreview", Sub(preview)
+                                             PrintDialogAccepted()
+                                             Ui.Press(preview, "cb_print")
+                                             preview.Close()
+                                         End Sub)
+            Ui.Press(form, "cb_print")
+        End Using
+        Assert.True(Printed.PdfWith(started, "LT345") IsNot Nothing, String.Join(" | ", messages))
+    End Sub
+
+    <Fact>
+    Public Sub SearchedOrdersAreExported()
+        Dim messages = Dialogs.CollectMessages()
+        IO.File.Delete("注文データ")
+        Using form = SearchList("346", "EX346")
+            Ui.OnShown("Frm_exportSelect", Sub(choice) Ui.Press(choice, "cb_ok"))
+            Ui.Press(form, "cb_export")
+        End Using
+        Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo("注文データ"))
+            Dim sheet = pkg.Workbook.Worksheets(1)
+            Dim cells = sheet.Cells(1, 1, sheet.Dimension.Rows, sheet.Dimension.Columns).Select(Function(c) CStr(c.Value))
+            Assert.Contains("EX346", cells)
+            Assert.Contains("届先太郎", cells)
+        End Using
+        IO.File.Delete("注文データ")
+    End Sub
+
     ''' <summary>The fee is the prefecture's band for the line's weight (unit weight x quantity); the amount is quantity x unit price; the footer sums amounts and fees.</summary>
     <Fact>
     Public Sub ShippingFeeFollowsTheWeightBandOfThePrefecture()

@@ -554,7 +554,7 @@ namespace GrapeCity.Win.MultiRow
             int y = e.Y - AutoScrollPosition.Y - HeaderHeight, x = e.X - AutoScrollPosition.X;
             if (y < 0) return;
             int row = y / RowHeight;
-            if (row >= Rows.Count) return;
+            if (row >= Rows.Count) { FooterMouseDown(x, y - Rows.Count * RowHeight); return; }
             var p = new Point(x, y - row * RowHeight);
             var c = Rows[row].Cells.Where(k => k.Visible).LastOrDefault(k => k.Bounds.Contains(p));
             if (c == null) return;
@@ -573,6 +573,17 @@ namespace GrapeCity.Win.MultiRow
                 c.Value = !CheckBoxCell.IsChecked(c.Value);
                 CellEditedFormattedValueChanged?.Invoke(this, new CellEditedFormattedValueChangedEventArgs(row, c.CellIndex, c.Name));
                 CellContentClick?.Invoke(this, new CellEventArgs(row, c.CellIndex, c.Name));
+            }
+        }
+
+        void FooterMouseDown(int x, int y)
+        {
+            foreach (var f in ColumnFooters.Where(s => s.Visible))
+            {
+                var c = f.Cells.Where(k => k.Visible).LastOrDefault(k => k.Bounds.Contains(new Point(x, y)));
+                if (c != null && c.IsButton && c.Enabled) CellContentButtonClick?.Invoke(this, new CellEventArgs(-1, c.CellIndex, c.Name));
+                if (c != null) return;
+                y -= SectionHeight(f);
             }
         }
 
