@@ -8,7 +8,7 @@ Imports System.IO
 Partial Public Class frm_denprint
     Inherits System.Windows.Forms.Form
 
-    Private Function ue_update(ByVal buydetail As str_buydetail, ByVal j As Cls_PrintJoken) As Boolean
+    Friend Shared Function ue_update(ByVal buydetail As str_buydetail, ByVal j As Cls_PrintJoken) As Boolean
 
         Dim i_str As String = ""
 

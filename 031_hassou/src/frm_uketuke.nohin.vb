@@ -79,11 +79,7 @@ Partial Public Class frm_uketuke
             End If
             cls_buy.Dispose()
             If PrintDenpyo(buy, buydetail, joken) = False Then Exit Sub
-            If joken.PreviewFlg = False Then
-                Dim pn() As String = {"@print_dt", "@company_cd", "@denno", "@den_toroku_dt", "@row_no"}
-                Dim pv() As String = {Date.Today.ToString("yyyy/MM/dd"), ClsGloval.gs_company, buydetail.Denno, dendt, buydetail.row_no}
-                cmn.modMSSSql.ParmExecute("UPDATE Buy_Detail SET print_flg = '1', hasou_kaisu = '1', print_dt = ? WHERE company_cd = ? AND denno = ? AND den_toroku_dt = ? AND row_no = ?", pn, pv, True)
-            End If
+            If joken.PreviewFlg = False AndAlso frm_denprint.ue_update(buydetail, joken) = False Then Exit Sub
         Next
     End Sub
 
