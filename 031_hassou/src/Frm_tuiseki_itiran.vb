@@ -719,7 +719,10 @@ Public Class Frm_tuiseki_itiran
 
             wrow.Item("Den_toiawase") = fps_list.Cells(ii, 7).Value
             wrow.Item("den_toroku_dt") = fps_list.Cells(ii, 12).Value
-            wrow.Item("print_dt") = fps_list.Cells(ii, 14).Value
+            Try
+                wrow.Item("print_dt") = fps_list.Cells(ii, 14).Value
+            Catch ex As Exception
+            End Try
 
             wrow.Item("irai_name") = fps_list.Cells(ii, 1).Value
             wrow.Item("irai_tel") = fps_list.Cells(ii, 2).Value

@@ -121,7 +121,7 @@ Public Class ListTest
     End Sub
 
     ''' <summary>The list the caller's print button opens: its rows, then printed.</summary>
-    Private Shared Function ListOpenedBy(form As Form, expected As String) As DataTable
+    Friend Shared Function ListOpenedBy(form As Form, expected As String) As DataTable
         Dim rows As DataTable = Nothing
         Dim pdf As String = Nothing
         Ui.OnShown("FrmListPreview", Sub(preview)

@@ -1,3 +1,4 @@
+Imports FarPoint.Win.Spread
 Imports Xunit
 
 ''' <summary>送り状追跡: frm_SelectToiawase and Frm_tuiseki as 037's menu opens them; a slip looked up by its tracking number.</summary>
@@ -6,7 +7,7 @@ Public Class TrackingTest
     <Fact>
     Public Sub TrackingNumberOpensItsSlipOnTheTrackingScreen()
         SlipPrintTest.Order("373", 37301, "101", "TUISEKI TODOKE")
-        Db.Exec("INSERT INTO Print_status (Denno, Den_toiawase, den_toroku_dt, row_no, company_cd) VALUES (37301, '373000000013', @p0, 1, '373')", Date.Today)
+        Db.Exec("UPDATE Print_status SET Den_toiawase = '373000000013' WHERE company_cd = '373'")
         Dim messages = Dialogs.CollectMessages()
         Dim sel As New hassou.frm_SelectToiawase
         sel.SetValue(Ui.Glovals("373"))
@@ -33,6 +34,34 @@ Public Class TrackingTest
         End Using
         sel.Dispose()
         Assert.Equal({"入力された問い合わせ番号は登録されていません"}, messages)
+    End Sub
+
+    ''' <summary>送り状追跡一覧: one row per slip line (a printed one with its number, one not yet printed); 抽出者リスト印刷 prints them; 選択 hands the slip back.</summary>
+    <Fact>
+    Public Sub ListShowsOneRowPerSlipAndPrintsIt()
+        SlipPrintTest.Order("374", 37401, "101", "ITIRAN TODOKE")
+        Db.Exec("INSERT INTO Buy_detail (company_cd, Denno, den_toroku_dt, row_no, sort_no, dentype, Customer_id, Customer_name, syohin_name1, Syohin_su1, print_flg) VALUES ('374', 37401, @p0, 2, 2, 101, 3, N'UNPRINTED LINE', N'APPLE', 1, '0')", Date.Today)
+        Db.Exec("UPDATE Buy_detail SET Syohin_su2 = 0, Syohin_su3 = 0 WHERE company_cd = '374'")
+        Db.Exec("UPDATE Print_status SET Den_toiawase = '374000000016', print_dt = @p0 WHERE company_cd = '374' AND row_no = 1", Date.Now)
+        Dim messages = Dialogs.CollectMessages()
+        Using form As New hassou.Frm_tuiseki_itiran
+            form.SetValue(Ui.Glovals("374"))
+            form.Show()
+            Application.DoEvents()
+            Ui.Press(form, "cb_search")
+            Dim sheet = Ui.Find(Of FpSpread)(form, "fp_list").ActiveSheet
+            Assert.Equal(2, sheet.RowCount)
+            Dim printed = If(sheet.Cells(0, 3).Text = "ITIRAN TODOKE", 0, 1)
+            Assert.Equal("374000000016", sheet.Cells(printed, 7).Text)
+            Assert.Equal("", sheet.Cells(1 - printed, 7).Text)
+            Dim rows = ListTest.ListOpenedBy(form, "374000")
+            Assert.Equal({"374000000016", ""}, rows.Rows.Cast(Of DataRow).Select(Function(r) r("Den_toiawase").ToString()).OrderByDescending(Function(t) t))
+            Ui.ClickCell(Ui.Find(Of FpSpread)(form, "fp_list"), printed, 0)
+            Assert.True(form.ib_rt)
+            Assert.Equal({37401L, 1L}, {form.il_denno, form.il_row})
+            Assert.Equal(Date.Today, form.idt_uke)
+        End Using
+        Assert.Empty(messages)
     End Sub
 
 End Class

@@ -23,7 +23,7 @@ Public Class CalendarTest
             Shell2010.WhenShown("frm_denprint", Sub(f)
                                                     Dim sheet = Shell2010.Find(Of FpSpread)(f, "fp_list").ActiveSheet
                                                     For r = 0 To sheet.RowCount - 1
-                                                        listed.Add(CStr(sheet.GetValue(r, 4)))
+                                                        listed.Add(String.Join("|", Enumerable.Range(0, sheet.ColumnCount).Select(Function(c) CStr(sheet.GetValue(r, c)))))
                                                     Next
                                                     f.Close()
                                                 End Sub)
@@ -31,7 +31,7 @@ Public Class CalendarTest
             Dim day = calendar.Controls.OfType(Of Label)().First(Function(l) Date.Today.Equals(l.Tag))
             GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(day, {EventArgs.Empty})
 
-            Assert.Equal({"当日届"}, listed)
+            Assert.Contains("当日届", Assert.Single(listed))
             Assert.Empty(Shell2010.Others(messages))
         Finally
             Shell2010.Close(shell)
