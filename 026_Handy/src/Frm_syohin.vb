@@ -551,6 +551,7 @@ Public Class Frm_syohin
         wfrm.is_syocd = syohincd
         wfrm.is_sortno = "1"
         wfrm.is_kbn = kbn
+        wfrm.SetValue(ClsGloval)
         wfrm.ShowDialog()
         If wfrm.ib_rtc Then
             Select Case kbn

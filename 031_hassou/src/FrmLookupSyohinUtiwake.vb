@@ -5,7 +5,7 @@ Imports cmn
 ''' a totals row kept as its last row. Callers set ag_joken, is_syocd and optionally c_utis before
 ''' showing it, and read ib_rtc, ib_back and c_utis afterwards.
 ''' </summary>
-Public Class FrmLookupSyohinUtiwake
+Partial Public Class FrmLookupSyohinUtiwake
 
     'プレコード名称
     Public ib_rtc As Boolean = False '正常終了フラグ

@@ -52,7 +52,7 @@ Public Class HandyTest
     End Sub
 
     ''' <summary>Walks the wizard from the sender to the print, each step as its own dialog, and ends it.</summary>
-    Private Shared Function RunWizard(glovals As cls.Cls_GlovalValiable) As List(Of String)
+    Private Shared Function RunWizard(glovals As cls.Cls_GlovalValiable, Optional products As Action(Of Form) = Nothing) As List(Of String)
         Dim messages = Dialogs.CollectMessages()
         Dim irai As New Handy.Frm_irai
         irai.SetValue(glovals)
@@ -72,6 +72,7 @@ Public Class HandyTest
                                 sheet.Cells(0, 4).Value = "APPLE"
                                 sheet.Cells(1, 2).Value = 2
                                 sheet.Cells(1, 6).Value = 1200
+                                If products IsNot Nothing Then products(syohin)
                                 OnForm("Frm_printjoken",
                                     Sub(joken)
                                         OnForm("Frm_afterprint", Sub(after) Press(after, "btn_finish"))
@@ -110,6 +111,31 @@ Public Class HandyTest
         Assert.Equal(buy.Rows(0)("Denno").ToString, detail.Rows(0)("Denno").ToString)
         Assert.NotEqual(buy.Rows(0)("Customer_id").ToString, detail.Rows(0)("Customer_id").ToString)
         Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM Customer WHERE company_cd = '261'")))
+    End Sub
+
+    <Fact>
+    Public Sub SetProductOpensItsCompanysBreakdown()
+        Company("263")
+        Db.Exec("DELETE FROM m_syohin_detail WHERE company_cd = '263'")
+        Db.Exec("INSERT INTO m_syohin (company_cd, syohin_cd, syohin_name, tanka, kumiawase_flg, yusen_flg) VALUES ('263', 'SET1', 'GIFT', 0, '1', '1')")
+        Db.Exec("INSERT INTO m_syohin_detail (company_cd, syohin_cd, syohin_detail_cd, tani, juryo, tanka, suryo) VALUES ('263', 'SET1', 'H1', 'KO', 0.5, 1200, 2)")
+        Dim breakdown = -1, listed = -1
+        RunWizard(New cls.Cls_GlovalValiable With {.gs_company = "263", .gs_inidenpyo = "51", .gs_nyukin = "001"},
+            Sub(syohin)
+                Dim grid = Find(Of FpSpread)(syohin, "fp_list")
+                grid.ActiveSheet.SetActiveCell(0, 2)
+                grid.EditMode = True
+                grid.EditingControl.Text = "SET1"
+                OnForm("FrmLookupSyohinUtiwake",
+                    Sub(lookup)
+                        breakdown = Find(Of FpSpread)(lookup, "fp_list2").ActiveSheet.RowCount
+                        listed = Find(Of FpSpread)(lookup, "fp_list").ActiveSheet.RowCount
+                        Press(lookup, "cb_close")
+                    End Sub)
+                grid.EditMode = False
+            End Sub)
+        Assert.Equal(2, breakdown)
+        Assert.Equal(1, listed)
     End Sub
 
     <Fact>
