@@ -53,25 +53,26 @@ Partial Public Class frm_uketuke
         frm_p.Dispose()
 
         Dim dendt As String = Convert.ToDateTime(txt_uke_dt.Text).ToString("yyyy/MM/dd")
-        Dim ds As New DataSet
-        Dim con As New System.Data.OleDb.OleDbConnection
-        If cmn.modMSSSql.MSSSqlConnect(con, True) = False Then Exit Sub
-        Using da As New System.Data.OleDb.OleDbDataAdapter("SELECT row_no FROM Buy_detail WHERE company_cd = ? AND Denno = ? AND den_toroku_dt = ? ORDER BY sort_no, row_no", con)
-            da.SelectCommand.Parameters.AddWithValue("@company_cd", ClsGloval.gs_company)
-            da.SelectCommand.Parameters.AddWithValue("@denno", Convert.ToInt64(txt_no.Text))
-            da.SelectCommand.Parameters.AddWithValue("@den_toroku_dt", dendt)
-            da.Fill(ds)
-        End Using
-        con.Dispose()
+        Dim order As New str_buy
+        Dim lines() As str_buydetail = Nothing
+        order.Denno = txt_no.Text
+        order.den_toroku_dt = dendt
+        order.company_cd = ClsGloval.gs_company
+        Dim tyumon As New Cls_Tyumon
+        If tyumon.SearchKeyTyumon(order, lines) = False Then
+            MessageBox.Show("注文書の検索に失敗しました。")
+            Exit Sub
+        End If
+        tyumon.Dispose()
 
-        For Each dr As DataRow In ds.Tables(0).Rows
+        For Each line As str_buydetail In lines
             Dim cls_buy As New Cls_Tyumon
             Dim buy As New str_buy
             Dim buydetail As New str_buydetail
             buydetail.Denno = txt_no.Text
             buydetail.den_toroku_dt = dendt
             buydetail.company_cd = ClsGloval.gs_company
-            buydetail.row_no = dr("row_no").ToString
+            buydetail.row_no = line.row_no
             If cls_buy.SearchKeyTyumonPrint(buy, buydetail) = False Then
                 MessageBox.Show("注文書の検索に失敗しました。")
                 cls_buy.Dispose()
