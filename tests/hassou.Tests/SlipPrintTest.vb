@@ -37,7 +37,7 @@ Public Class SlipPrintTest
             Dim started = Date.Now.AddSeconds(-1)
             Dialogs.OnNextDialog(Sub(joken) Ui.Press(joken, "btn_next"))
             Ui.Press(form, "cb_search_sumi")
-            Dim pdf = Printed.PdfSince(started)
+            Dim pdf = Printed.PdfWith(started, "530-0001")
             Assert.NotNull(pdf)
             Assert.Contains("530-0001", Printed.Text(pdf))
         End Using

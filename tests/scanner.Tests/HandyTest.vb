@@ -97,7 +97,7 @@ Public Class HandyTest
         Dim started = Date.Now
         Dim messages = RunWizard(New cls.Cls_GlovalValiable With {.gs_company = "261", .gs_inidenpyo = "51", .gs_nyukin = "001"})
         Assert.Empty(messages)
-        Dim pdf = Printed.PdfSince(started)
+        Dim pdf = Printed.PdfWith(started, "TODOKE TARO")
         Assert.NotNull(pdf)
         Assert.Contains("TODOKE TARO", Printed.Text(pdf))
         Dim buy = Db.Rows("SELECT Denno, Customer_id, Customer_name FROM Buy WHERE company_cd = '261'")
