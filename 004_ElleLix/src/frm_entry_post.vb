@@ -90,7 +90,7 @@ Public Class frm_entry_post
         If imageurl <> "" Then
             ' The image shown on screen is saved, not the chosen file, so any rotation from the
             ' context menu goes into the saved post. It is written as JPEG before resizing.
-            gazou.Image.Save(My.Application.Info.DirectoryPath + "\tempsave.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+            gazou.Image.Save(My.Application.Info.DirectoryPath + "/tempsave.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
             imageurl = My.Application.Info.DirectoryPath + "\tempsave.jpg"
             ' The resized copy replaces imageurl, so the insert or update gets rsize.jpg rather
             ' than the user's own file.

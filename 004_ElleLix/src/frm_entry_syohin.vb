@@ -56,7 +56,7 @@ Public Class frm_entry_syohin
         If imageurl <> "" Then
             ' Saves the image as currently shown, so any rotation from the context menu is kept.
             ' It is written as JPEG even when a BMP was chosen.
-            gazou.Image.Save(My.Application.Info.DirectoryPath & "\tempsave.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+            gazou.Image.Save(My.Application.Info.DirectoryPath & "/tempsave.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
             imageurl = My.Application.Info.DirectoryPath & "\tempsave.jpg"
             '縮小する
             cls_resize.ResizeImage(imageurl, My.Application.Info.DirectoryPath & "\rsize.jpg", 300, 0, "HighQualityBilinear")

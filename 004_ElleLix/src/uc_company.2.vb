@@ -139,7 +139,7 @@ Partial Public Class uc_company
                                         ' load.
                                         FileHelper.WriteFileByteArray(My.Application.Info.DirectoryPath & "\temp\noenfile", fl2)
 
-                                        flnm = My.Application.Info.DirectoryPath & "\temp\noenfile"
+                                        flnm = My.Application.Info.DirectoryPath & "/temp/noenfile"
 
                                         If My.Computer.FileSystem.FileExists(flnm) Then
                                             pbx_noenfile.ImageLocation = flnm
@@ -169,7 +169,7 @@ Partial Public Class uc_company
 
                                         FileHelper.WriteFileByteArray(My.Application.Info.DirectoryPath & "\temp\compfile1", fl2)
 
-                                        flnm = My.Application.Info.DirectoryPath & "\temp\compfile1"
+                                        flnm = My.Application.Info.DirectoryPath & "/temp/compfile1"
 
                                         If My.Computer.FileSystem.FileExists(flnm) Then
                                             pbx_compfile1.ImageLocation = flnm
@@ -192,7 +192,7 @@ Partial Public Class uc_company
 
                                         FileHelper.WriteFileByteArray(My.Application.Info.DirectoryPath & "\temp\compfile2", fl2)
 
-                                        flnm = My.Application.Info.DirectoryPath & "\temp\compfile2"
+                                        flnm = My.Application.Info.DirectoryPath & "/temp/compfile2"
 
                                         If My.Computer.FileSystem.FileExists(flnm) Then
                                             pbx_compfile2.ImageLocation = flnm
@@ -214,7 +214,7 @@ Partial Public Class uc_company
 
                                         FileHelper.WriteFileByteArray(My.Application.Info.DirectoryPath & "\temp\compfile3", fl2)
 
-                                        flnm = My.Application.Info.DirectoryPath & "\temp\compfile3"
+                                        flnm = My.Application.Info.DirectoryPath & "/temp/compfile3"
 
                                         If My.Computer.FileSystem.FileExists(flnm) Then
                                             pbx_compfile3.ImageLocation = flnm
@@ -236,7 +236,7 @@ Partial Public Class uc_company
 
                                         FileHelper.WriteFileByteArray(My.Application.Info.DirectoryPath & "\temp\compfile4", fl2)
 
-                                        flnm = My.Application.Info.DirectoryPath & "\temp\compfile4"
+                                        flnm = My.Application.Info.DirectoryPath & "/temp/compfile4"
 
                                         If My.Computer.FileSystem.FileExists(flnm) Then
                                             pbx_compfile4.ImageLocation = flnm
@@ -362,7 +362,7 @@ Partial Public Class uc_company
             ' An empty path means no entrance picture, and then nothing is added to NoenImages or
             ' NoenNames.
             If noenurl <> "" Then
-                pbx_noenfile.Image.Save(My.Application.Info.DirectoryPath & "\temp\noensave.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                pbx_noenfile.Image.Save(My.Application.Info.DirectoryPath & "/temp/noensave.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
                 noenurl = My.Application.Info.DirectoryPath & "\temp\noensave.jpg"
 
                 ' Only the resized nosyo.jpg is read and uploaded. The intermediate noensave.jpg
@@ -389,7 +389,7 @@ Partial Public Class uc_company
             ' the list position, identifies each picture.
             If compurl1 <> "" Then
 
-                pbx_compfile1.Image.Save(My.Application.Info.DirectoryPath & "\temp\noen0.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                pbx_compfile1.Image.Save(My.Application.Info.DirectoryPath & "/temp/noen0.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
 
                 compurl1 = My.Application.Info.DirectoryPath & "\temp\noen0.jpg"
 
@@ -402,7 +402,7 @@ Partial Public Class uc_company
 
             If compurl2 <> "" Then
 
-                pbx_compfile2.Image.Save(My.Application.Info.DirectoryPath & "\temp\noen1.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                pbx_compfile2.Image.Save(My.Application.Info.DirectoryPath & "/temp/noen1.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
                 compurl2 = My.Application.Info.DirectoryPath & "\temp\noen1.jpg"
 
                 compurl2 = My.Application.Info.DirectoryPath & "\temp\noen1.jpg"
@@ -414,7 +414,7 @@ Partial Public Class uc_company
 
             If compurl3 <> "" Then
 
-                pbx_compfile3.Image.Save(My.Application.Info.DirectoryPath & "\temp\noen2.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                pbx_compfile3.Image.Save(My.Application.Info.DirectoryPath & "/temp/noen2.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
 
                 compurl3 = My.Application.Info.DirectoryPath & "\temp\noen2.jpg"
 
@@ -427,7 +427,7 @@ Partial Public Class uc_company
 
             If compurl4 <> "" Then
 
-                pbx_compfile4.Image.Save(My.Application.Info.DirectoryPath & "\temp\noen3.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                pbx_compfile4.Image.Save(My.Application.Info.DirectoryPath & "/temp/noen3.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
 
                 compurl4 = My.Application.Info.DirectoryPath & "\temp\noen3.jpg"
 

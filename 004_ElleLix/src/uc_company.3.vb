@@ -622,7 +622,7 @@ Partial Public Class uc_company
         Dim t_img As String
         For Each item As DictionaryEntry In images
             t_img = ""
-            t_img = My.Application.Info.DirectoryPath + "\temp\" + item.Key.ToString()
+            t_img = My.Application.Info.DirectoryPath + "/temp/" + item.Key.ToString()
             Try
 
                 Dim targetFile As String = t_img

@@ -192,7 +192,7 @@ Public Class uc_event
                     Dim filedata() As Byte = CType(fps_list.Cells(li, 8).Value, Byte())
                     ' For example, id 15 gives temp\nissi15, which is re-saved as nissi15-1.jpg
                     ' and sent as eventreg-15-1.JPG.
-                    img = My.Application.Info.DirectoryPath + "\temp\" + itemname + id
+                    img = My.Application.Info.DirectoryPath + "/temp/" + itemname + id
                     ElleLix.FileHelper.WriteFileByteArray(img, filedata)
                     ' The stored bytes are re-encoded as JPEG. The image is disposed so the file
                     ' is not held open when DelTempFile removes it.

@@ -217,7 +217,7 @@ Public Class uc_info
                     ' The stored image bytes go to the temp folder under the application
                     ' directory, then are re-saved as JPEG with a "-1.jpg" suffix. For id 42 this
                     ' gives temp\nissi42 and temp\nissi42-1.jpg.
-                    filename = My.Application.Info.DirectoryPath + "\temp\" & itemname & ls_id
+                    filename = My.Application.Info.DirectoryPath + "/temp/" & itemname & ls_id
 
                     ElleLix.FileHelper.WriteFileByteArray(filename, gazou)
                     Dim bmp As System.Drawing.Image = System.Drawing.Image.FromFile(filename)

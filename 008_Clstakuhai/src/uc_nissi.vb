@@ -230,7 +230,7 @@ Public Class uc_nissi
 
                     '一時ファイル作成（中間ディレクトリにフォーマットを待避）
                     '一時ファイル名称決定
-                    ls_temppath = My.Application.Info.DirectoryPath & "\temp\" & itemname & ls_newid
+                    ls_temppath = My.Application.Info.DirectoryPath & "/temp/" & itemname & ls_newid
                     '一時ファイル作成
                     ElleLix.FileHelper.WriteFileByteArray(ls_temppath, lby_gazou)
 
