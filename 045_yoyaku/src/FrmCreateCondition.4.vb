@@ -262,10 +262,9 @@ Partial Public Class FrmCreateCondition
                         in_str_buy.nyukin_kakutei_flg = "0"
                         in_str_buy.nyukin_cd = Nothing
                     End If
-                    ' This runs after the rb_seikyu_sitei block. When rb_todoke_dou_irai is
-                    ' checked, the row's customer becomes the billing code and replaces any code
-                    ' taken from lbl_seikyu_id.
-                    If rb_todoke_dou_irai.Checked = True Then
+                    ' This runs after the rb_seikyu_sitei block. When rb_todoke_dou_sei is
+                    ' checked, the row's customer becomes the billing code.
+                    If rb_todoke_dou_sei.Checked = True Then
                         '届け先が請求の場合
                         in_str_buy.seikyu_cd = BlankCheckValue(rowT("customer_id")).ToString
                     End If

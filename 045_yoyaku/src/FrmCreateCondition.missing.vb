@@ -291,7 +291,7 @@ Partial Public Class FrmCreateCondition
     ''' <summary>
     ''' スポット商品: the unit price of the chosen product and the amounts.
     ''' </summary>
-    Private Sub SpotSyohinChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmb_spot_syohin1.SelectedIndexChanged, cmb_spot_syohin2.SelectedIndexChanged, cmb_spot_syohin3.SelectedIndexChanged
+    Private Sub SpotSyohinChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmb_spot_syohin1.SelectedIndexChanged, cmb_spot_syohin2.SelectedIndexChanged, cmb_spot_syohin3.SelectedIndexChanged, txb_spot_syohin_su1.TextChanged, txb_spot_syohin_su2.TextChanged, txb_spot_syohin_su3.TextChanged
         Dim cmbs As ComboBox() = {cmb_spot_syohin1, cmb_spot_syohin2, cmb_spot_syohin3}
         Dim tankas As TextBox() = {txb_spot_syohin_tanka1, txb_spot_syohin_tanka2, txb_spot_syohin_tanka3}
         Dim sus As TextBox() = {txb_spot_syohin_su1, txb_spot_syohin_su2, txb_spot_syohin_su3}

@@ -23,6 +23,9 @@ Partial Public Class FrmReservation
         AddHandler Me.cmb_spot_syohin1.SelectedIndexChanged, AddressOf Me.SpotSyohinChanged
         AddHandler Me.cmb_spot_syohin2.SelectedIndexChanged, AddressOf Me.SpotSyohinChanged
         AddHandler Me.cmb_spot_syohin3.SelectedIndexChanged, AddressOf Me.SpotSyohinChanged
+        AddHandler Me.txb_spot_syohin_su1.TextChanged, AddressOf Me.SpotSyohinChanged
+        AddHandler Me.txb_spot_syohin_su2.TextChanged, AddressOf Me.SpotSyohinChanged
+        AddHandler Me.txb_spot_syohin_su3.TextChanged, AddressOf Me.SpotSyohinChanged
 
         '期間の定期設定
         SetPeriodSycle()

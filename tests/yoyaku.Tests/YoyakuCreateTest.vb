@@ -118,6 +118,27 @@ Public Class YoyakuCreateTest
     End Sub
 
     <Fact>
+    Public Sub ANamedRequesterWithTheRecipientBilledBillsEachRecipient()
+        Company("Y36")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = OpenCondition("Y36", #2030-03-04#, #2030-03-10#)
+            Find(Of RadioButton)(form, "rb_irai_sitei").Checked = True
+            Find(Of Label)(form, "lbl_irai_id").Text = "1"
+            Find(Of RadioButton)(form, "rb_todoke_dou_sei").Checked = True
+            Find(Of CheckBox)(form, "ckb_c_yobi1").Checked = True
+            Press(form, "b_create_yotei_p")
+        End Using
+
+        Assert.DoesNotContain("請求先の顧客番号が指定されていません。", messages)
+        Dim billed = Db.Rows("SELECT DISTINCT b.Customer_id, b.seikyu_cd, d.Customer_id FROM Buy b JOIN Buy_detail d ON d.Denno = b.Denno AND d.company_cd = b.company_cd WHERE b.company_cd = 'Y36' ORDER BY d.Customer_id").Rows
+        Assert.Equal(2, billed.Count)
+        For Each r As DataRow In billed
+            Assert.Equal("1", r(0).ToString)
+            Assert.Equal(r(2).ToString, r(1).ToString)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ARosterOfMembersFoundByPhoneIsSavedAndItsMembersGetTheOrders()
         Company("Y35")
         Db.Exec("UPDATE Customer SET Customer_tel = '03-1234-000' + CAST(Customer_id AS nvarchar) WHERE company_cd = 'Y35'")

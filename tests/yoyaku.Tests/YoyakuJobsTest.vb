@@ -81,6 +81,23 @@ Public Class YoyakuJobsTest
     End Sub
 
     <Fact>
+    Public Sub ASpotLineAmountFollowsItsQuantity()
+        Company("Y15")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = OpenReservation("Y15")
+            FillPeriod(form, #2030-03-01#, #2030-03-31#)
+            Find(Of RadioButton)(form, "rb_spot").Checked = True
+            Find(Of ComboBox)(form, "cmb_spot_syohin1").SelectedIndex = 1
+            Find(Of TextBox)(form, "txb_spot_syohin_su1").Text = "3"
+            Press(form, "cb_update")
+        End Using
+
+        Dim r = Db.Rows("SELECT spot_syohin_su1, spot_syohin_amount1 FROM t_reservation WHERE company_cd = 'Y15'").Rows(0)
+        Assert.Equal(3, CInt(r(0)))
+        Assert.Equal(3000, CInt(r(1)))
+    End Sub
+
+    <Fact>
     Public Sub AReservationWithoutARequesterIsNotSaved()
         Company("Y13")
         Dim messages = Dialogs.CollectMessages()
