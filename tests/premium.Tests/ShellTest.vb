@@ -32,6 +32,27 @@ Public Class ShellTest
     End Sub
 
     <Fact>
+    Public Sub TheStartListsTodaysTasksOfPortalIniCompany()
+        Dim comment = "本日" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Db.Exec("INSERT INTO t_task (hiduke, comment, tanto, company_cd, kanryo_flg) VALUES (@p0, @p1, N'担当', '001', '0')", Date.Today, comment)
+        Dim asm = GetType(premium.Frm_Mdi).Assembly
+        asm.GetType("premium.GlovalValiable").GetField("ClsGloval").GetValue(Nothing).gs_company = ""
+        ' The program's start (My.MyApplication) raises Startup before it creates the shell.
+        Dim app = Activator.CreateInstance(asm.GetType("premium.My.MyApplication"), True)
+        app.GetType().GetMethod("OnStartup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(app, {New ApplicationServices.StartupEventArgs(New ObjectModel.ReadOnlyCollection(Of String)(New String() {}))})
+        Dim messages As List(Of String) = Nothing
+        Dim shell = Shell2010.Start(messages)
+        Try
+            Dim sheet = Shell2010.Find(Of FpSpread)(shell, "fp_list").ActiveSheet
+            Assert.Contains(comment, Enumerable.Range(0, sheet.RowCount).Select(Function(i) CStr(sheet.Cells(i, 3).Value)))
+        Finally
+            Shell2010.Close(shell)
+            Db.Exec("DELETE FROM t_task WHERE comment = @p0", comment)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ATaskIsSavedForTheDayAndDeleted()
         Dim comment = "予定" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim messages As List(Of String) = Nothing
