@@ -161,4 +161,30 @@ Public Class MeisaiTest
                         End Sub)
         Assert.True(PdfWith(started, "送り状 52"), String.Join(" | ", messages))
     End Sub
+    <Fact>
+    Public Sub TheShippingRosterListsTheInvoicedSlipsBehindItsContractCheck()
+        InvoiceTest.Company("887")
+        ProgramSettings.PointAtTestDatabase("seikyu", "TAKUHAIConnectionString")
+        InvoiceTest.Order("887", 887001, 1001, 2, 100, 500)
+        Db.Exec("INSERT INTO Print_status (Denno, den_toroku_dt, row_no, company_cd, Den_toiawase, print_dt) VALUES (887001, '2024-05-10', 1, '887', '887000000017', '2024-05-11')")
+        Dim messages = Dialogs.CollectMessages()
+        Dim shown As DataTable = Nothing
+        IssueOne("887", Sub(meisai)
+                            ' 発送名簿 shows where dordeno.dll (its contract) stands beside the program: the form as that check leaves it.
+                            Dim roster = Find(Of Button)(meisai, "cb_hassou")
+                            roster.Visible = True
+                            Dim grab As Action(Of Form) = Nothing
+                            grab = Sub(p)
+                                       Dim viewer = Find(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(p, "CrystalReportViewer1")
+                                       If viewer.ReportSource Is Nothing Then InvoiceTest.OnShown("発送名簿", grab) : Return
+                                       shown = CType(CType(viewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).DataSource, DataTable)
+                                       p.BeginInvoke(New Action(AddressOf p.Close))
+                                   End Sub
+                            InvoiceTest.OnShown("発送名簿", grab)
+                            roster.PerformClick()
+                        End Sub)
+        Assert.True(shown IsNot Nothing, String.Join(" | ", messages))
+        Assert.Contains("887000000017", shown.Rows.Cast(Of DataRow).Select(Function(r) r("Den_toiawase").ToString))
+        Assert.All(shown.Rows.Cast(Of DataRow), Sub(r) Assert.Equal("届け先", r("todoke_name")))
+    End Sub
 End Class
