@@ -43,11 +43,45 @@ Public Class Frm_master
         dt.Columns("cd").MaxLength = 3
         dt.Columns("name").MaxLength = name_length
         dt.AcceptChanges()
-        dgv_list.DataSource = dt
+        ' The grid holds the rows unbound (Mono's DataGridView adds no typed new row to a bound DataTable);
+        ' each row keeps its DataRow in Tag, and ue_gridToTable copies the grid back before a save.
+        dgv_list.Rows.Clear()
+        dgv_list.Columns.Clear()
+        For Each col As DataColumn In dt.Columns
+            If col.DataType Is GetType(Boolean) Then
+                dgv_list.Columns.Add(New DataGridViewCheckBoxColumn With {.Name = col.ColumnName})
+            Else
+                dgv_list.Columns.Add(New DataGridViewTextBoxColumn With {.Name = col.ColumnName, .MaxInputLength = col.MaxLength})
+            End If
+        Next
+        For Each row As DataRow In dt.Rows
+            dgv_list.Rows(dgv_list.Rows.Add(row.ItemArray)).Tag = row
+        Next
         dgv_list.Columns("cd").HeaderText = "コード"
         dgv_list.Columns("name").HeaderText = "名称"
         dgv_list.Columns("name").Width = 300
         If flg_column <> "" Then dgv_list.Columns("use").HeaderText = "使用"
+    End Sub
+
+    Private Sub ue_gridToTable()
+        dgv_list.EndEdit()
+        For Each gr As DataGridViewRow In dgv_list.Rows
+            If gr.IsNewRow Then Continue For
+            Dim row As DataRow = gr.Tag
+            If row Is Nothing Then
+                row = dt.NewRow()
+                dt.Rows.Add(row)
+                gr.Tag = row
+            End If
+            For Each col As DataColumn In dt.Columns
+                Dim v As Object = If(gr.Cells(col.ColumnName).Value, DBNull.Value)
+                If Not row(col).Equals(v) Then row(col) = v
+            Next
+        Next
+    End Sub
+
+    Private Sub dgv_list_UserDeletingRow(ByVal sender As Object, ByVal e As DataGridViewRowCancelEventArgs) Handles dgv_list.UserDeletingRow
+        If e.Row.Tag IsNot Nothing Then CType(e.Row.Tag, DataRow).Delete()
     End Sub
 
     Private Function ue_check() As Boolean
@@ -69,7 +103,7 @@ Public Class Frm_master
     End Function
 
     Private Function ue_update() As Boolean
-        dgv_list.EndEdit()
+        ue_gridToTable()
         If ue_check() = False Then Return False
         Dim flg As String = If(flg_column = "", "", ", " & flg_column)
         For Each row As DataRow In dt.Rows
@@ -102,7 +136,7 @@ Public Class Frm_master
     End Sub
 
     Private Sub Frm_master_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        dgv_list.EndEdit()
+        ue_gridToTable()
         If dt.GetChanges Is Nothing Then Exit Sub
         If MessageBox.Show("表示されているデータには変更が加えられています。保存しますか？", "保存の確認", MessageBoxButtons.YesNo, MessageBoxIcon.None, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
             ue_update()

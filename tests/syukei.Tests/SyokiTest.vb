@@ -102,9 +102,21 @@ Public Class SyokiTest
         Assert.Equal("大阪府", rows.Rows(1)("Customer_add1"))
     End Sub
 
+    ''' <summary>Types the values into the grid's new-row line, one cell after the other, as a user does.</summary>
     Private Shared Sub AddRow(form As Form, ParamArray values() As Object)
-        Dim dt = DirectCast(Find(Of DataGridView)(form, "dgv_list").DataSource, DataTable)
-        dt.Rows.Add(values)
+        Dim grid = Find(Of DataGridView)(form, "dgv_list")
+        Dim r = grid.NewRowIndex
+        For i = 0 To values.Length - 1
+            grid.CurrentCell = grid.Rows(r).Cells(i)
+            grid.BeginEdit(True)
+            If TypeOf values(i) Is Boolean Then
+                DirectCast(grid.CurrentCell, IDataGridViewEditingCell).EditingCellFormattedValue = values(i)
+                grid.NotifyCurrentCellDirty(True)
+            Else
+                grid.EditingControl.Text = CStr(values(i))
+            End If
+            grid.EndEdit()
+        Next
     End Sub
 
     <Fact>
@@ -139,7 +151,6 @@ Public Class SyokiTest
             AddRow(f, "101", "一", True)
             AddRow(f, "101", "二", True)
             Find(Of Button)(f, "cb_update").PerformClick()
-            DirectCast(Find(Of DataGridView)(f, "dgv_list").DataSource, DataTable).RejectChanges()
         End Using
         Assert.Contains("コード 101 が重複しています。", messages)
         Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM m_tekiyo WHERE company_cd = '964'")))
