@@ -97,6 +97,19 @@ Public Class MeisaiTest
     End Sub
 
     <Fact>
+    Public Sub ThePrintedInvoiceShowsItsAmounts()
+        InvoiceTest.Company("889")
+        InvoiceTest.Order("889", 889001, 1001, 3, 1234, 0)
+        Dim messages = Dialogs.CollectMessages()
+        Dim started = Date.Now
+        IssueOne("889", Sub(meisai)
+                            InvoiceTest.OnShown("Print", Sub(d) d.AcceptButton.PerformClick())
+                            Find(Of Button)(meisai, "cb_print").PerformClick()
+                        End Sub)
+        Assert.True(PdfWith(started, "3702"), String.Join(" | ", messages))
+    End Sub
+
+    <Fact>
     Public Sub ThePostalSlipIsPrintedForTheInvoice()
         InvoiceTest.Company("885")
         InvoiceTest.Order("885", 885001, 1001, 2, 100, 500)

@@ -53,7 +53,9 @@ namespace PlainReport
             return w;
         }
 
-        // Title and notes head every page; each table follows with its column names and its rows, one boxed line each.
+        // Title and notes head every page; each table follows with its column names and its rows. Columns keep the width
+        // of their widest text; those that do not fit beside the others go on further lines of the same record, so every field
+        // of a row reaches the page whole.
         public static List<PlainPage> FromTables(string title, IList<string> notes, IList<DataTable> tables, bool landscape)
         {
             var pages = new List<PlainPage>();
@@ -75,26 +77,35 @@ namespace PlainReport
             foreach (var t in tables)
             {
                 var cols = t.Columns.Cast<DataColumn>().ToList();
-                var w = cols.Select(c => Math.Min(240f, Math.Max(30f, t.Rows.Cast<DataRow>().Take(300)
-                    .Select(r => TextWidth(Text(r[c]))).DefaultIfEmpty(0).Max()) + 8)).ToList();
-                for (int i = 0; i < cols.Count; i++) w[i] = Math.Max(w[i], Math.Min(120f, TextWidth(cols[i].ColumnName) + 6));
-                float sum = w.Sum();
-                if (sum > width) { float k = Math.Max(width / sum, 0.5f); for (int i = 0; i < w.Count; i++) w[i] *= k; }
-                Action<Func<int, string>, bool> line = (cell, bold) =>
+                var w = cols.Select(c => Math.Min(width, Math.Max(30f, Math.Max(TextWidth(c.ColumnName), t.Rows.Cast<DataRow>().Where(r => r.RowState != DataRowState.Deleted)
+                    .Select(r => TextWidth(Text(r[c]))).DefaultIfEmpty(0).Max())) + 8)).ToList();
+                // bands: the columns of each line of a record, in order
+                var bands = new List<List<int>>();
+                float bx = width;
+                for (int i = 0; i < cols.Count; i++)
                 {
-                    float x = Margin;
-                    for (int i = 0; i < cols.Count && x + w[i] <= Margin + width + 0.5f; x += w[i], i++)
-                        page.Add(x, y, w[i], Line, cell(i), 8, bold, true);
-                    y += Line;
+                    if (bx + w[i] > width + 0.5f) { bands.Add(new List<int>()); bx = 0; }
+                    bands[bands.Count - 1].Add(i); bx += w[i];
+                }
+                float height = bands.Count * Line + (bands.Count > 1 ? 4 : 0);
+                Action<Func<int, string>, bool> record = (cell, bold) =>
+                {
+                    foreach (var band in bands)
+                    {
+                        float x = Margin;
+                        foreach (var i in band) { page.Add(x, y, w[i], Line, cell(i), 8, bold, true); x += w[i]; }
+                        y += Line;
+                    }
+                    if (bands.Count > 1) y += 4;
                 };
-                if (y + 3 * Line > bottom) newPage();
+                if (y + Line + 2 * height > bottom) newPage();
                 if (tables.Count > 1) { page.Add(Margin, y, width, Line, t.TableName, 9, true); y += Line + 2; }
-                line(i => cols[i].ColumnName, true);
+                record(i => cols[i].ColumnName, true);
                 foreach (DataRow r in t.Rows)
                 {
                     if (r.RowState == DataRowState.Deleted) continue;
-                    if (y + Line > bottom) { newPage(); line(i => cols[i].ColumnName, true); }
-                    line(i => Text(r[cols[i]]), false);
+                    if (y + height > bottom) { newPage(); record(i => cols[i].ColumnName, true); }
+                    record(i => Text(r[cols[i]]), false);
                 }
                 y += Line;
             }
