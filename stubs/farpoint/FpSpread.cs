@@ -474,6 +474,7 @@ namespace FarPoint.Win.Spread
                 RaiseSelection(s);
                 var ct = s.GetCellType(h.r, h.c);
                 if (ct is ComboBoxCellType && !(ct is MultiOptionCellType) && CanEdit(s, h.r, h.c)) { StartEdit(null, false); if (editor is ComboBox cb) cb.DroppedDown = true; }
+                else if (ct is CheckBoxCellType && CanEdit(s, h.r, h.c)) StartEdit(null, false);
                 else if (EditModePermanent && CanEdit(s, h.r, h.c)) StartEdit(null, false);
             }
             Invalidate();
@@ -495,7 +496,7 @@ namespace FarPoint.Win.Spread
             var ct = s.GetCellType(h.r, h.c);
             bool locked = s.Protect && s.Cells[h.r, h.c].Locked;
             if (ct is ButtonCellType && !locked) RaiseButton(s, h.r, h.c);
-            else if (ct is CheckBoxCellType && !locked && Editable(s)) { s.data.SetValue(h.r, h.c, !CheckBoxCellType.IsChecked(s.data.GetValue(h.r, h.c))); RaiseButton(s, h.r, h.c); Change?.Invoke(this, new ChangeEventArgs(ViewOf(s), h.r, h.c)); }
+            else if (ct is CheckBoxCellType && !locked && Editable(s)) Toggle(s, h.r, h.c);
             else if (ct is MultiOptionCellType mo && !locked && Editable(s))
             {
                 for (int i = 0; i < mo.Items.Length; i++)
@@ -503,6 +504,13 @@ namespace FarPoint.Win.Spread
             }
         }
 
+        void Toggle(SheetView s, int r, int c)
+        {
+            bool on = !CheckBoxCellType.IsChecked(s.data.GetValue(r, c));
+            s.data.SetValue(r, c, on);
+            if (editor is CheckBox ck && editRow == r && editCol == c) ck.Checked = on;
+            RaiseButton(s, r, c); Change?.Invoke(this, new ChangeEventArgs(ViewOf(s), r, c));
+        }
         void RaiseButton(SheetView s, int r, int c) { Invalidate(); ButtonClicked?.Invoke(this, new EditorNotifyEventArgs(ViewOf(s), editor, r, c)); }
         void RaiseSelection(SheetView s) { SelectionChanged?.Invoke(this, new SelectionChangedEventArgs(ViewOf(s), s.selections.LastOrDefault() ?? new CellRange(s.ActiveRowIndex, s.ActiveColumnIndex, 1, 1))); }
 
@@ -625,7 +633,7 @@ namespace FarPoint.Win.Spread
             {
                 var ct = s.GetCellType(s.ActiveRowIndex, s.ActiveColumnIndex);
                 bool locked = s.Protect && s.Cells[s.ActiveRowIndex, s.ActiveColumnIndex].Locked;
-                if (ct is CheckBoxCellType && !locked && Editable(s)) { s.data.SetValue(s.ActiveRowIndex, s.ActiveColumnIndex, !CheckBoxCellType.IsChecked(s.data.GetValue(s.ActiveRowIndex, s.ActiveColumnIndex))); RaiseButton(s, s.ActiveRowIndex, s.ActiveColumnIndex); e.Handled = true; return; }
+                if (ct is CheckBoxCellType && !locked && Editable(s)) { StartEdit(null, false); Toggle(s, s.ActiveRowIndex, s.ActiveColumnIndex); e.Handled = true; return; }
                 if (ct is ButtonCellType && !locked) { RaiseButton(s, s.ActiveRowIndex, s.ActiveColumnIndex); e.Handled = true; return; }
             }
             if (HandleKey(e.KeyData, false)) { e.Handled = true; Invalidate(); }
@@ -664,7 +672,7 @@ namespace FarPoint.Win.Spread
             if (ct is ButtonCellType) return !(s.Protect && s.Cells[r, c].Locked);
             if (!Editable(s)) return false;
             if (s.Protect && s.Cells[r, c].Locked) return false;
-            if (ct != null && ct.Editor == EditorKind.None) return false;
+            if (ct != null && ct.Editor == EditorKind.None && !(ct is CheckBoxCellType)) return false;
             return true;
         }
 
@@ -688,6 +696,13 @@ namespace FarPoint.Win.Spread
                 b.Click += (o, e) => RaiseButton(s, r, c);
                 b.KeyDown += EditorKeyDown;
                 ed = b;
+            }
+            else if (ct is CheckBoxCellType)
+            {
+                // A check box cell edits through a check box over the cell: a click on it toggles the value.
+                var ck = new EditCheck { Owner = this, Checked = CheckBoxCellType.IsChecked(v), CheckAlign = ContentAlignment.MiddleCenter, BackColor = back.IsEmpty ? Color.White : back };
+                ck.CheckedChanged += (o, e) => { if (editor == ck && ck.Checked != CheckBoxCellType.IsChecked(s.data.GetValue(r, c))) Toggle(s, r, c); };
+                ed = ck;
             }
             else if (ct is ComboBoxCellType cbt)
             {
@@ -758,7 +773,7 @@ namespace FarPoint.Win.Spread
             try
             {
                 bool changed = false;
-                if (commit && !(ed is Button) && r < s.RowCount && c < s.ColumnCount)
+                if (commit && !(ed is ButtonBase) && r < s.RowCount && c < s.ColumnCount)
                 {
                     var ct = s.GetCellType(r, c) as BaseCellType;
                     object nv;
@@ -816,6 +831,11 @@ namespace FarPoint.Win.Spread
                 if (e.KeyChar == '\r' && !Multiline || e.KeyChar == '\t' || e.KeyChar == (char)27 || DigitsOnly && !char.IsControl(e.KeyChar) && !char.IsDigit(e.KeyChar)) e.Handled = true;
                 base.OnKeyPress(e);
             }
+        }
+        class EditCheck : CheckBox
+        {
+            public FpSpread Owner;
+            protected override void OnKeyDown(KeyEventArgs e) { base.OnKeyDown(e); Owner.EditorKeyDown(this, e); }
         }
         class EditCombo : FpCombo
         {

@@ -160,6 +160,23 @@ Public Class MasterTest
     End Sub
 
     <Fact>
+    Public Sub OneTickedCustomerIsTakenOutOfTheSearch()
+        Db.Exec("INSERT INTO Customer (Customer_id, company_cd, Customer_name, Customer_kana, non_search_flg) VALUES (1, '828', N'山田', N'ﾔﾏﾀﾞ', '0'), (2, '828', N'佐藤', N'ｻﾄｳ', '0')")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = Open(Of kihon.Frm_cust_search_flg)("828")
+            Dim grid = Find(Of FpSpread)(form, "fp_list")
+            Dim cell = grid.GetCellRectangle(0, 0, 1, 0)
+            Dim click As New MouseEventArgs(MouseButtons.Left, 1, cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2, 0)
+            For Each name In {"OnMouseDown", "OnMouseUp"}
+                GetType(Control).GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {click})
+            Next
+            Find(Of Button)(form, "cb_update").Focus()
+            Press(form, "cb_update")
+        End Using
+        Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM Customer WHERE company_cd = '828' AND non_search_flg = '1'")))
+    End Sub
+
+    <Fact>
     Public Sub FeeTableIsLookedUpBySlipTypeGroupAndWeight()
         Db.Exec("INSERT INTO DenType (dentype, denname, hyoji_flg, denflg, sort_no, company_cd) VALUES ('K1', N'宅急便', '1', '1', 1, '847'), ('K2', N'ゆうパック', '1', '1', 2, '847')")
         Db.Exec("INSERT INTO m_ken_soryo (company_cd, dentype, soryo_group, juryo, ken_id, soryo) VALUES ('847', 'K1', 'A', 2, 13, 1200), ('847', 'K1', 'A', 5, 13, 1500), ('847', 'K2', 'A', 2, 13, 900)")
