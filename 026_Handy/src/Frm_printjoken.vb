@@ -689,6 +689,8 @@ Public Class Frm_printjoken
         Else
             prtsyohin.soryo = BuyDetail.Soryo
         End If
+        ' The slip's total: the products' amounts and the fee, as the sheet's 合計 sums them.
+        prtsyohin.totalamount = (Convert.ToDecimal(BuyDetail.Soryo) + Convert.ToDecimal(BuyDetail.Syohin_amount1) + Convert.ToDecimal(BuyDetail.Syohin_amount2) + Convert.ToDecimal(BuyDetail.Syohin_amount3)).ToString
 
         If PrintJoken.DennoNonPrint = True Then
             prtsyohin.denban = ""

@@ -337,24 +337,28 @@ namespace FarPoint.Win.Spread
         {
             if (evalDepth > 20) return null;
             evalDepth++;
-            try { var p = new FormulaParser(this, f.TrimStart('=')); var v = p.Expr(); return v; }
+            try { var p = new FormulaParser(this, f.TrimStart('='), row, col); var v = p.Expr(); return v; }
             catch { return null; }
             finally { evalDepth--; }
         }
-        internal static bool ParseRef(string s, out int r, out int c)
+        // R1C1 references: Rn/Cn absolute, R[n]/C[n] relative to the formula's cell, R/C alone its own row/column.
+        const string R1C1 = @"R(\d+|\[-?\d+\])?C(\d+|\[-?\d+\])?";
+        internal static bool ParseRef(string s, out int r, out int c) => ParseRef(s, 0, 0, out r, out c);
+        internal static bool ParseRef(string s, int row, int col, out int r, out int c)
         {
-            var m = Regex.Match(s, @"^R(\d+)C(\d+)$", RegexOptions.IgnoreCase);
-            if (m.Success) { r = int.Parse(m.Groups[1].Value) - 1; c = int.Parse(m.Groups[2].Value) - 1; return true; }
+            var m = Regex.Match(s, "^" + R1C1 + "$", RegexOptions.IgnoreCase);
+            if (m.Success) { r = R1C1Part(m.Groups[1].Value, row); c = R1C1Part(m.Groups[2].Value, col); return true; }
             m = Regex.Match(s, @"^\$?([A-Z]+)\$?(\d+)$", RegexOptions.IgnoreCase);
             r = c = -1;
             if (!m.Success) return false;
             c = 0; foreach (var ch in m.Groups[1].Value.ToUpperInvariant()) c = c * 26 + (ch - 'A' + 1);
             c -= 1; r = int.Parse(m.Groups[2].Value) - 1; return true;
         }
+        static int R1C1Part(string p, int here) => p.Length == 0 ? here : p[0] == '[' ? here + int.Parse(p.Trim('[', ']')) : int.Parse(p) - 1;
         class FormulaParser
         {
-            SheetView s; string t; int i;
-            public FormulaParser(SheetView s, string t) { this.s = s; this.t = t.Replace(" ", ""); }
+            SheetView s; string t; int i, row, col;
+            public FormulaParser(SheetView s, string t, int row, int col) { this.s = s; this.t = t.Replace(" ", ""); this.row = row; this.col = col; }
             public double Expr()
             {
                 double v = Term();
@@ -394,12 +398,13 @@ namespace FarPoint.Win.Spread
             }
             IEnumerable<double> Arg()
             {
-                var m = Regex.Match(t.Substring(i), @"^(R\d+C\d+|\$?[A-Za-z]+\$?\d+)(:(R\d+C\d+|\$?[A-Za-z]+\$?\d+))?", RegexOptions.IgnoreCase);
+                var one = "(" + R1C1 + @"(?![A-Za-z\d])|\$?[A-Za-z]+\$?\d+)";
+                var m = Regex.Match(t.Substring(i), "^" + one + "(:" + one + ")?", RegexOptions.IgnoreCase);
                 if (!m.Success) return new[] { Expr() };
                 i += m.Length;
-                ParseRef(m.Groups[1].Value.Replace("$", ""), out int r1, out int c1);
+                ParseRef(m.Groups[1].Value.Replace("$", ""), row, col, out int r1, out int c1);
                 int r2 = r1, c2 = c1;
-                if (m.Groups[3].Success) ParseRef(m.Groups[3].Value.Replace("$", ""), out r2, out c2);
+                if (m.Groups[5].Success) ParseRef(m.Groups[5].Value.Replace("$", ""), row, col, out r2, out c2);
                 var list = new List<double>();
                 for (int r = Math.Min(r1, r2); r <= Math.Max(r1, r2); r++)
                     for (int c = Math.Min(c1, c2); c <= Math.Max(c1, c2); c++)

@@ -114,6 +114,30 @@ Public Class HandyTest
     End Sub
 
     <Fact>
+    Public Sub SheetAndSlipShowTheOrdersTotal()
+        Company("264")
+        Db.Exec("UPDATE User_DenType SET dentype = '101' WHERE company_cd = '264'")
+        Dim started = Date.Now
+        Dim total As Object = Nothing
+        Dim messages = RunWizard(New cls.Cls_GlovalValiable With {.gs_company = "264", .gs_inidenpyo = "101", .gs_nyukin = "001"},
+            Sub(syohin)
+                Dim grid = Find(Of FpSpread)(syohin, "fp_list")
+                For Each typed In {(0, "H1"), (1, "3")}
+                    grid.ActiveSheet.SetActiveCell(typed.Item1, 2)
+                    grid.EditMode = True
+                    grid.EditingControl.Text = typed.Item2
+                    grid.EditMode = False
+                Next
+                grid.ActiveSheet.Cells(6, 9).Value = 500
+                total = grid.ActiveSheet.Cells(7, 9).Value
+            End Sub)
+        Assert.Equal(4100, CInt(total))
+        Dim pdf = Printed.PdfWith(started, "TODOKE TARO")
+        Assert.True(pdf IsNot Nothing, String.Join(" | ", messages))
+        Assert.Contains("4100", Printed.Text(pdf))
+    End Sub
+
+    <Fact>
     Public Sub SetProductOpensItsCompanysBreakdown()
         Company("263")
         Db.Exec("DELETE FROM m_syohin_detail WHERE company_cd = '263'")
