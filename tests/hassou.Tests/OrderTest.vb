@@ -16,8 +16,8 @@ Public Class OrderTest
         Return form
     End Function
 
-    ''' <summary>Enters and saves one order of a new sender to a new recipient, as a user does.</summary>
-    Friend Shared Sub EnterOrder(company As String)
+    ''' <summary>Enters and saves one order of a new sender to a new recipient (or to none), as a user does.</summary>
+    Friend Shared Sub EnterOrder(company As String, Optional recipient As Boolean = True)
         For Each table In {"Buy", "Buy_detail", "buy_detail_syohin", "Customer", "m_syohin", "User_DenType"}
             Db.Exec("DELETE FROM " & table & " WHERE company_cd = @p0", company)
         Next
@@ -30,10 +30,15 @@ Public Class OrderTest
             Ui.Type(head, 0, "customer_tel", "03-1111-2222")
             Ui.Type(head, 0, "customer_name", "依頼花子")
             Ui.Type(head, 0, "customer_add1", "東京都千代田区1-1")
-            Ui.Click(detail, 0, "cb_new")
-            Ui.Type(detail, 0, "customer_tel", "06-3333-4444")
-            Ui.Type(detail, 0, "customer_name", "届先太郎")
-            Ui.Type(detail, 0, "customer_add1", "大阪府大阪市北区2-2")
+            If recipient Then
+                Ui.Click(detail, 0, "cb_new")
+                Ui.Type(detail, 0, "customer_tel", "06-3333-4444")
+                Ui.Type(detail, 0, "customer_name", "届先太郎")
+                Ui.Type(detail, 0, "customer_add1", "大阪府大阪市北区2-2")
+            Else
+                ' The cursor passes through the recipient's code without a key typed.
+                Ui.Type(detail, 0, "customer_id", "")
+            End If
             Ui.Type(detail, 0, "syohin_id1", "A1")
             Ui.Press(form, "cb_save")
         End Using
@@ -51,6 +56,14 @@ Public Class OrderTest
         Assert.Equal("届先太郎", rows.Rows(0)("Customer_name"))
         Assert.Equal("りんご", rows.Rows(0)("syohin_name1"))
         Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM Customer WHERE company_cd = '311'")))
+    End Sub
+
+    <Fact>
+    Public Sub OrderWithoutRecipientIsRefused()
+        Dim messages = Dialogs.CollectMessages()
+        EnterOrder("327", False)
+        Assert.Contains("1行目のお客様が指定されていません。", messages)
+        Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM Buy_detail WHERE company_cd = '327'")))
     End Sub
 
 End Class

@@ -129,7 +129,7 @@ namespace GrapeCity.Win.MultiRow
         CellPosition current = CellPosition.Empty;
         Control editor;
         Cell editCell;
-        bool suppress;
+        bool suppress, typed;
 
         public GcMultiRow()
         {
@@ -468,6 +468,7 @@ namespace GrapeCity.Win.MultiRow
             c.InitEditingControl(ed);
             c.Edited = ed.Text;
             suppress = false;
+            typed = false;
             ed.TextChanged += EditorChanged;
             if (ed is ComboBox cb) cb.SelectedIndexChanged += EditorChanged;
             ed.KeyDown += EditorKeyDown;
@@ -480,6 +481,7 @@ namespace GrapeCity.Win.MultiRow
         {
             if (suppress || editCell == null) return;
             editCell.Edited = editor.Text;
+            typed = true;
             CellEditedFormattedValueChanged?.Invoke(this, new CellEditedFormattedValueChangedEventArgs(editCell.RowIndex, editCell.CellIndex, editCell.Name));
         }
 
@@ -504,7 +506,8 @@ namespace GrapeCity.Win.MultiRow
             try { v = c.GetEditingValue(editor); }
             catch (Exception ex) { RaiseDataError(row, c, ex); return false; }
             CloseEditor();
-            c.Value = v;
+            // A cell left without a change keeps its value (a never-typed cell stays Nothing).
+            if (typed) c.Value = v;
             CellValidated?.Invoke(this, new CellEventArgs(row, c.CellIndex, c.Name));
             return true;
         }
