@@ -53,3 +53,20 @@ INSERT INTO KEN_DATA (KEN_NAME, BUNRUI_NAME, ID, SORTNO_TAKUHAI, SORTNO) VALUES
 (N'鹿児島県', N'九州', 46, 46, 46),
 (N'沖縄県', N'沖縄', 47, 47, 47)
 GO
+-- Slip type 51 (郵便取扱票), which 請求's 郵便取扱票印刷 and 季節's 取扱票 print, beside the company's other slips.
+INSERT INTO INI_DenType (dentype, denname, hyoji_flg, denflg, gyosya_cd, koguti_flg, sort_no) VALUES (N'51', N'郵便取扱票', N'1', N'2', N'999', N'0', 51)
+INSERT INTO DenType (dentype, denname, hyoji_flg, denflg, gyosya_cd, koguti_flg, sort_no, company_cd, toroku_dt, koshin_dt)
+SELECT dentype, denname, hyoji_flg, denflg, gyosya_cd, koguti_flg, sort_no, N'001', GETDATE(), GETDATE() FROM INI_DenType WHERE dentype = N'51'
+GO
+-- The carriers the slip types name by gyosya_cd (独自問合せ番号設定 offers 1 and 10).
+INSERT INTO m_gyosya (gyosya_cd, gyosya_name) VALUES
+(1, N'ヤマト運輸'),
+(2, N'日本通運'),
+(3, N'福山通運'),
+(5, N'西濃運輸'),
+(7, N'トナミ運輸'),
+(9, N'佐川急便'),
+(10, N'日本郵便'),
+(998, N'その他'),
+(999, N'郵便物')
+GO

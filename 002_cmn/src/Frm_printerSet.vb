@@ -1,10 +1,11 @@
 Public Class Frm_printerSet
 
     ''' <summary>
-    ''' Both stay empty until the set button is pressed.
+    ''' They stay empty until the set button is pressed.
     ''' </summary>
     Public printer_name As String = ""
     Public paperno As String = ""
+    Public paper_name As String = ""
 
     Private Sub Frm_printerSet_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -70,8 +71,9 @@ Public Class Frm_printerSet
         printer_name = cmb_printer.Text
         ' The paper code is returned as the label's text, not as a number.
         paperno = lbl_paperno.Text
+        paper_name = cmb_paper.Text
 
-        ' Only this button returns OK; closing with Button2 leaves both fields empty, so callers
+        ' Only this button returns OK; closing with Button2 leaves the fields empty, so callers
         ' should check DialogResult first.
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()

@@ -19,6 +19,7 @@ Partial Class Frm_siyodenpyo
     Private Sub InitializeComponent()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.cb_update = New System.Windows.Forms.Button()
+        Me.cb_printer = New System.Windows.Forms.Button()
         Me.cb_close = New System.Windows.Forms.Button()
         Me.dgv_list = New System.Windows.Forms.DataGridView()
         Me.Panel1.SuspendLayout()
@@ -28,10 +29,11 @@ Partial Class Frm_siyodenpyo
         'Panel1
         '
         Me.Panel1.Controls.Add(Me.cb_close)
+        Me.Panel1.Controls.Add(Me.cb_printer)
         Me.Panel1.Controls.Add(Me.cb_update)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Top
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(584, 55)
+        Me.Panel1.Size = New System.Drawing.Size(984, 55)
         '
         'cb_update
         '
@@ -40,6 +42,14 @@ Partial Class Frm_siyodenpyo
         Me.cb_update.Size = New System.Drawing.Size(125, 55)
         Me.cb_update.TabIndex = 1
         Me.cb_update.Text = "登録"
+        '
+        'cb_printer
+        '
+        Me.cb_printer.Dock = System.Windows.Forms.DockStyle.Left
+        Me.cb_printer.Name = "cb_printer"
+        Me.cb_printer.Size = New System.Drawing.Size(160, 55)
+        Me.cb_printer.TabIndex = 3
+        Me.cb_printer.Text = "プリンタ・用紙"
         '
         'cb_close
         '
@@ -61,7 +71,7 @@ Partial Class Frm_siyodenpyo
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(584, 461)
+        Me.ClientSize = New System.Drawing.Size(984, 561)
         Me.Controls.Add(Me.dgv_list)
         Me.Controls.Add(Me.Panel1)
         Me.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
@@ -77,5 +87,6 @@ Partial Class Frm_siyodenpyo
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents cb_update As System.Windows.Forms.Button
     Friend WithEvents cb_close As System.Windows.Forms.Button
+    Friend WithEvents cb_printer As System.Windows.Forms.Button
     Friend WithEvents dgv_list As System.Windows.Forms.DataGridView
 End Class

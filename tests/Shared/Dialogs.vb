@@ -52,6 +52,15 @@ Public Module Dialogs
         t.Start()
     End Sub
 
+    ''' <summary>Answers the program's printer-and-paper chooser (cmn.Frm_printerSet) once it is up: picks the printer and paper, presses 設定.</summary>
+    Public Sub AnswerPrinterSet(printer As String, paper As String)
+        OnNextDialog(Sub(f)
+                         DirectCast(f.Controls.Find("cmb_printer", True)(0), ComboBox).SelectedItem = printer
+                         DirectCast(f.Controls.Find("cmb_paper", True)(0), ComboBox).SelectedItem = paper
+                         DirectCast(f.Controls.Find("Button1", True)(0), Button).PerformClick()
+                     End Sub)
+    End Sub
+
     ''' <summary>Runs the action on the top form once a new modal window has opened (on the UI thread).</summary>
     Public Sub OnNextDialog(action As Action(Of Form))
         Dim before = Application.OpenForms.Count

@@ -161,4 +161,26 @@ Public Class SyokiTest
         Assert.Equal("テスト便", Db.Scalar("SELECT denname FROM dentype WHERE ( hyoji_flg = '1' ) AND company_cd = '965'"))
     End Sub
 
+    <Fact>
+    Public Sub DefaultSlipWithItsPrinterAndPaperReachesTheCompany()
+        Db.Exec("INSERT INTO m_company (company_cd, company_name) VALUES ('966', N'初期伝票')")
+        Dim messages = Dialogs.CollectMessages()
+        Using f As New syoki.Frm_siyodenpyo
+            f.SetValue(Gloval("966"))
+            f.Show()
+            Dim grid = Find(Of DataGridView)(f, "dgv_list")
+            grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("dentype").Value) = "101").Cells("syoki")
+            grid.CurrentCell.Value = True
+            Dialogs.AnswerPrinterSet("PDF", "A4")
+            Find(Of Button)(f, "cb_printer").PerformClick()
+            Find(Of Button)(f, "cb_update").PerformClick()
+        End Using
+        Dim company As New cls.Cls_company
+        Assert.True(company.SearchKey("966"))
+        Assert.Equal("101", company.ini_dentype)
+        Dim slip = Db.Rows("SELECT default_printer, prtname FROM DenType WHERE company_cd = '966' AND dentype = '101'").Rows(0)
+        Assert.Equal("PDF", slip("default_printer"))
+        Assert.Equal("A4", slip("prtname"))
+    End Sub
+
 End Class
