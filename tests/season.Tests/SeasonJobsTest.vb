@@ -18,7 +18,7 @@ Public Class SeasonJobsTest
             Db.Exec("DELETE FROM " & table & " WHERE company_cd = @p0", company)
         Next
         Db.Exec("INSERT INTO m_company (company_cd, company_name, company_yubinaccount_no) VALUES (@p0, @p1, @p2)", company, "SEASON " & company, "001234567890")
-        For Each d In dentypes.Split(","c)
+        For Each d In dentypes.Split({","c}, StringSplitOptions.RemoveEmptyEntries)
             Db.Exec("DELETE FROM User_DenType WHERE company_cd = @p0 AND dentype = @p1", company, d)
             Db.Exec("INSERT INTO User_DenType (username, company_cd, dentype, denname, hyoji_flg, sort_no, left_margin, top_margin, default_printer, prtname, syoki_flg) " &
                     "VALUES (SYSTEM_USER, @p0, @p1, @p2, '1', @p3, 0, 0, 'PDF', 'A4', '1')", company, d, "TYPE" & d, CInt(d))
@@ -162,6 +162,34 @@ Public Class SeasonJobsTest
         ' One print job per customer: the second customer's postcard.
         Assert.NotNull(PdfWith(started, "03-1313-0002"))
         Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM m_print_taisyo WHERE company_cd = 'S13'")))
+    End Sub
+
+    <Fact>
+    Public Sub EnvelopesSetUpIn使用送り状登録ArePrintedForTheTickedCustomers()
+        Company("S43", "", "SATO", "KATO")
+        Db.Exec("UPDATE Customer SET Customer_tel = '03-1343-0002' WHERE company_cd = 'S43' AND Customer_id = 2")
+        Dim messages = Dialogs.CollectMessages()
+        Using f As New syoki.Frm_siyodenpyo
+            f.SetValue(New cls.Cls_GlovalValiable With {.gs_company = "S43"})
+            f.Show()
+            Dim grid = Find(Of DataGridView)(f, "dgv_list")
+            Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("dentype").Value) = "142")
+            row.Cells("use").Value = True
+            row.Cells("syoki").Value = True
+            grid.CurrentCell = row.Cells("denname")
+            Dialogs.AnswerPrinterSet("PDF", "A4")
+            Press(f, "cb_printer")
+            Press(f, "cb_update")
+        End Using
+        Dim started = Date.Now.AddSeconds(-1)
+        Using form = Open("S43", season.EnumMenuKbn.ss, "はがき・ラベル印刷")
+            Dim combo = Find(Of ComboBox)(form, "cbo_dentype")
+            combo.SelectedIndex = combo.Items.IndexOf("封筒(角形2号)")
+            WhenShown("Frm_con_hagaki", Sub(con) Press(con, "cb_ok"))
+            Press(form, "cb_print")
+        End Using
+        Assert.Empty(messages)
+        Assert.NotNull(PdfWith(started, "03-1343-0002"))
     End Sub
 
     <Fact>
