@@ -102,6 +102,8 @@ Public Class Frm_Preview_Free
         If PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' PrintDialog.Document shares the document's PrinterSettings, so the printer and page
             ' range chosen above apply to this print.
+            ' The preview leaves its own controller on the document under Mono: print through the standard one.
+            PrintPreviewControl1.Document.PrintController = New System.Drawing.Printing.StandardPrintController
             PrintPreviewControl1.Document.Print()
             '印刷履歴の書込み
             If list_name = "LabelPrint" Then

@@ -78,12 +78,14 @@ Public Class ListsTest
             form.Show()
             Dim doc = Find(Of PrintPreviewControl)(form, "PrintPreviewControl1").Document
             Assert.NotNull(doc)
-            Dim pages = 0
-            AddHandler doc.PrintPage, Sub() pages += 1
+            Dim started = Date.Now.AddSeconds(-1)
             Find(Of Button)(form, "cb_print").PerformClick()
             Assert.True(printed)
-            ' two pages each time the document is run (the preview's run may come on top of the print's)
-            Assert.True(pages >= 2 AndAlso pages Mod 2 = 0, pages.ToString())
+            ' the preview still shows its pages after the print
+            form.Refresh()
+            Dim pdf = PdfWith(started, "1000000007")
+            Assert.NotNull(pdf)
+            Assert.Equal(2, PageCount(pdf))
         End Using
         Assert.Empty(messages)
     End Sub

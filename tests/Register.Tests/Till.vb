@@ -124,6 +124,21 @@ Public Module Till
         Return Nothing
     End Function
 
+    ''' <summary>The newest PDF since a moment that holds the text (other programs may print to the same folder meanwhile).</summary>
+    Public Function PdfWith(started As Date, expected As String) As String
+        Dim dir = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        For i = 1 To 60
+            For Each f In IO.Directory.GetFiles(dir, "*.pdf").Where(Function(x) IO.File.GetLastWriteTime(x) >= started)
+                Try
+                    If PdfText(f).Contains(expected) Then Return f
+                Catch ex As IO.IOException
+                End Try
+            Next
+            Threading.Thread.Sleep(500)
+        Next
+        Return Nothing
+    End Function
+
     Public Function PageCount(pdf As String) As Integer
         Dim reader As New iTextSharp.text.pdf.PdfReader(pdf)
         Dim n = reader.NumberOfPages
