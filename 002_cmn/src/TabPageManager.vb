@@ -22,6 +22,8 @@ Public Class TabPageManager
             Next
             tab.TabPages.Insert(pos, page)
         End If
+        ' Mono leaves a page hidden that comes to the selected index by an insert or a removal: show it.
+        If tab.SelectedTab IsNot Nothing Then tab.SelectedTab.Show()
     End Sub
 
 End Class

@@ -32,6 +32,20 @@ Public Class ShellTest
     End Sub
 
     <Fact>
+    Public Sub TheMenusSettingsButtonLiesBelowTheWindowTabs()
+        Dim messages As List(Of String) = Nothing
+        Dim shell = Shell2010.Start(messages)
+        Try
+            ' 初期設定 on the maximised menu is where a click reaches it, not under the shell's strip of window tabs.
+            Dim button = Shell2010.Find(Of Control)(Shell2010.Menu(shell), "cb_gyomu")
+            Dim strip = Shell2010.Find(Of Control)(shell, "GcMdiTabControl1")
+            Assert.False(strip.RectangleToScreen(strip.ClientRectangle).IntersectsWith(button.RectangleToScreen(button.ClientRectangle)))
+        Finally
+            Shell2010.Close(shell)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ATaskIsSavedForTheDayAndDeleted()
         Dim comment = "予定" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim messages As List(Of String) = Nothing

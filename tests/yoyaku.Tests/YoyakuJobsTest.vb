@@ -81,6 +81,19 @@ Public Class YoyakuJobsTest
     End Sub
 
     <Fact>
+    Public Sub TheRegularBuyersPageShowsAgainAfterASpotReservation()
+        Company("Y15")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = OpenReservation("Y15")
+            Find(Of RadioButton)(form, "rb_spot").Checked = True
+            Press(form, "cb_new")
+            Dim tabs = Find(Of TabControl)(form, "TabControl1")
+            Assert.Equal("定期購入者", tabs.SelectedTab.Text)
+            Assert.True(tabs.SelectedTab.Visible)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AReservationWithoutARequesterIsNotSaved()
         Company("Y13")
         Dim messages = Dialogs.CollectMessages()

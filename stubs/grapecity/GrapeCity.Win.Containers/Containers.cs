@@ -140,6 +140,8 @@ namespace GrapeCity.Win.Containers
                 TabPages.Insert(at, page);
             }
             if (sel != null && sel != page && TabPages.Contains(sel) && SelectedTab != sel) SelectedTab = sel;
+            // Mono keeps the index of a removed selected page and leaves the page that takes it hidden: show it.
+            SelectedTab?.Show();
         }
 
         protected override void OnDeselecting(System.Windows.Forms.TabControlCancelEventArgs e)
@@ -163,11 +165,14 @@ namespace GrapeCity.Win.Containers
     }
 
     // One tab per MDI child of the form it sits on; selecting a tab activates that child.
+    // It docks at the top, so the MDI children's area starts below its strip.
     public class GcMdiTabControl : TabControl, ISupportInitialize
     {
         readonly List<Form> children = new List<Form>();
         Form host;
         bool syncing;
+
+        public GcMdiTabControl() { Dock = DockStyle.Top; }
 
         public new TabAppearance Appearance { get; set; }
         public CloseButtonVisibility CloseButtonVisibility { get; set; }

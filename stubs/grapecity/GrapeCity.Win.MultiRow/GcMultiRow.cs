@@ -314,19 +314,27 @@ namespace GrapeCity.Win.MultiRow
             if (row.IsNewRow && !suppress)
             {
                 row.IsNewRow = false;
+                // The new row given a value becomes a record of the bound table, with every value the row holds.
+                if (boundTable != null && row.DataBoundItem == null)
+                {
+                    var nr = boundTable.NewRow();
+                    foreach (var k in row.Cells) WriteField(row, nr, k);
+                    boundTable.Rows.Add(nr);
+                    row.DataBoundItem = new DataView(boundTable).Cast<DataRowView>().First(x => x.Row == nr);
+                }
                 if (AllowUserToAddRows) { var n = NewRow(null); n.IsNewRow = true; ((List<Row>)Rows).Add(n); UpdateExtent(); }
             }
-            if (row.DataBoundItem is DataRowView v)
-            {
-                var field = !string.IsNullOrEmpty(c.DataField) ? c.DataField : c.Name;
-                if (field != null && v.Row.Table.Columns.Contains(field))
-                {
-                    try { v.Row[field] = c.Value ?? DBNull.Value; }
-                    catch (Exception ex) { RaiseDataError(row.Index, c, ex); }
-                }
-            }
+            if (row.DataBoundItem is DataRowView v) WriteField(row, v.Row, c);
             if (!suppress) CellValueChanged?.Invoke(this, new CellEventArgs(row.Index, c.CellIndex, c.Name));
             Invalidate();
+        }
+
+        void WriteField(Row row, DataRow dr, Cell c)
+        {
+            var field = !string.IsNullOrEmpty(c.DataField) ? c.DataField : c.Name;
+            if (field == null || !dr.Table.Columns.Contains(field)) return;
+            try { dr[field] = c.Value ?? DBNull.Value; }
+            catch (Exception ex) { RaiseDataError(row.Index, c, ex); }
         }
 
         void RaiseDataError(int row, Cell c, Exception ex)
@@ -453,6 +461,8 @@ namespace GrapeCity.Win.MultiRow
         {
             var c = CurrentCell;
             if (c == null || !c.IsEditable) return false;
+            // Entering the row for new records asks for its default values; they do not make it a record yet.
+            if (CurrentRow.IsNewRow) { suppress = true; DefaultValuesNeeded?.Invoke(this, new RowEventArgs(CurrentRow)); suppress = false; }
             var ed = c.CreateEditingControl();
             if (ed == null) return false;
             var st = c.InheritedStyle;
