@@ -1244,7 +1244,7 @@ Public Class Frm_todoke
 
     End Function
 
-    Private Function PrintDenpyo(ByVal buy As cls.str_buy, ByVal buydetail As cls.str_buydetail, ByVal joken As cls.Cls_PrintJoken, ByRef con As System.Data.OleDb.OleDbConnection, ByRef tx As System.Data.OleDb.OleDbTransaction) As Boolean
+    Public Shared Function PrintDenpyo(ByVal buy As cls.str_buy, ByVal buydetail As cls.str_buydetail, ByVal joken As cls.Cls_PrintJoken, ByRef con As System.Data.OleDb.OleDbConnection, ByRef tx As System.Data.OleDb.OleDbTransaction) As Boolean
 
         '印刷用レイアウト(住所等)
         Dim str1 As New print.str_print

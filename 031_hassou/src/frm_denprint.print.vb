@@ -3,7 +3,7 @@ Imports cls
 Partial Public Class frm_denprint
 
     ''' <summary>
-    ''' 印刷実行: prints the ticked slips under the chosen conditions, marks them printed and
+    ''' 印刷実行: prints the ticked slips under the chosen conditions through moduleHassou.PrintSlips and
     ''' collects the carrier rows, which are then written out through ue_export.
     ''' </summary>
     Private Function ue_print() As Boolean
@@ -22,11 +22,10 @@ Partial Public Class frm_denprint
             l.Clear()
         Next
 
-        Dim flg_print As Boolean = False
-        Dim flg_koguti As Boolean = False
+        Dim buys As New List(Of str_buy)
+        Dim buydetails As New List(Of str_buydetail)
         For i As Integer = 0 To fps_list.RowCount - 1
             If Convert.ToBoolean(fps_list.Cells(i, 0).Value) = False Then Continue For
-            flg_print = True
 
             Dim cls_buy As New Cls_Tyumon
             Dim buy As New str_buy
@@ -42,28 +41,21 @@ Partial Public Class frm_denprint
             End If
             cls_buy.Dispose()
             If ib_dmflg Then buydetail.dentype = dmdentype
-
-            If PrintDenpyo(buy, buydetail, joken) = False Then Return False
-            If buydetail.KogutiDentype = "108" And joken.KogutiPrint <> Cls_PrintJoken.Koguti.OkuriOnly Then flg_koguti = True
-
-            If joken.PreviewFlg = False Then
-                If ue_update(buydetail, joken) = False Then Return False
-            End If
-            ue_print_export(buy, buydetail, joken)
+            buys.Add(buy)
+            buydetails.Add(buydetail)
         Next
 
-        If flg_print = False Then
+        If buydetails.Count = 0 Then
             MessageBox.Show("印刷の対象となるデータはありません。")
             Return False
         End If
 
-        If perikancnt.Count + sollateccnt.Count + sagawacnt.Count + yupackcnt.Count > 0 Then ue_export()
+        If PrintSlips(buys.ToArray, buydetails.ToArray, joken) = False Then Return False
+        For i As Integer = 0 To buydetails.Count - 1
+            ue_print_export(buys(i), buydetails(i), joken)
+        Next
 
-        If flg_koguti Then
-            Dim st_mod As New KogutiPrint.StartModule
-            st_mod.start("108", ClsGloval)
-            st_mod.Dispose()
-        End If
+        If perikancnt.Count + sollateccnt.Count + sagawacnt.Count + yupackcnt.Count > 0 Then ue_export()
         Return True
     End Function
 

@@ -65,6 +65,8 @@ Partial Public Class frm_uketuke
         End If
         tyumon.Dispose()
 
+        Dim buys As New List(Of str_buy)
+        Dim buydetails As New List(Of str_buydetail)
         For Each line As str_buydetail In lines
             Dim cls_buy As New Cls_Tyumon
             Dim buy As New str_buy
@@ -79,9 +81,10 @@ Partial Public Class frm_uketuke
                 Exit Sub
             End If
             cls_buy.Dispose()
-            If PrintDenpyo(buy, buydetail, joken) = False Then Exit Sub
-            If joken.PreviewFlg = False AndAlso frm_denprint.ue_update(buydetail, joken) = False Then Exit Sub
+            buys.Add(buy)
+            buydetails.Add(buydetail)
         Next
+        PrintSlips(buys.ToArray, buydetails.ToArray, joken)
     End Sub
 
     ''' <summary>
