@@ -23,6 +23,9 @@ Public Class Cls_PrintJoken : Implements IDisposable
         Print = 1
         PrintOn = 1
         PrintHittyaku = 2
+        ' The names 034 writes (the company, or nobody, as sender where the orderer is the recipient)
+        Gemini = 1
+        Zennou = 2
     End Enum
 
     ''' <summary>
