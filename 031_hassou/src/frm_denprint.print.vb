@@ -50,7 +50,7 @@ Partial Public Class frm_denprint
             Return False
         End If
 
-        If PrintSlips(buys.ToArray, buydetails.ToArray, joken) = False Then Return False
+        If PrintSlips(buys.ToArray, buydetails.ToArray, joken, ClsGloval) = False Then Return False
         For i As Integer = 0 To buydetails.Count - 1
             ue_print_export(buys(i), buydetails(i), joken)
         Next

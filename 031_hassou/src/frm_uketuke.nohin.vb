@@ -84,7 +84,7 @@ Partial Public Class frm_uketuke
             buys.Add(buy)
             buydetails.Add(buydetail)
         Next
-        PrintSlips(buys.ToArray, buydetails.ToArray, joken)
+        PrintSlips(buys.ToArray, buydetails.ToArray, joken, ClsGloval)
     End Sub
 
     ''' <summary>

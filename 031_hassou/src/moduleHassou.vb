@@ -11,10 +11,11 @@ Public Module moduleHassou
     ''' gives them) the way Frm_todoke's 印刷 does: clears this login's queued labels, prints each line through
     ''' Frm_todoke.PrintDenpyo (DENPRINT types print at once; laser, B2 and free slips are queued in KronekoB2,
     ''' small-parcel labels in PrintKoguti), marks the lines printed unless previewed, then prints the queue
-    ''' through DrataVio, FreeOkurijo and KogutiPrint. Returns False when a line could not be printed; nothing
-    ''' is marked printed then.
+    ''' through DrataVio, FreeOkurijo and KogutiPrint. cglobal (the caller's company settings) becomes hassou's
+    ''' ClsGloval. Returns False when a line could not be printed; nothing is marked printed then.
     ''' </summary>
-    Public Function PrintSlips(ByVal buys() As str_buy, ByVal buydetails() As str_buydetail, ByVal joken As Cls_PrintJoken) As Boolean
+    Public Function PrintSlips(ByVal buys() As str_buy, ByVal buydetails() As str_buydetail, ByVal joken As Cls_PrintJoken, ByVal cglobal As Cls_GlovalValiable) As Boolean
+        ClsGloval = cglobal
         If MySqlDelete("DELETE FROM PrintKoguti Where UserName = SYSTEM_USER", True) = False Then
             MessageBox.Show("小口データの初期化に失敗しました。")
             Return False
