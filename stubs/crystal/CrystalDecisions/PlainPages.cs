@@ -46,11 +46,13 @@ namespace PlainReport
             return Convert.ToString(v, CultureInfo.CurrentCulture);
         }
 
+        // Width in 1/100 inch of the text in the bold 8 point font (the widest a cell's text is drawn in).
+        static Graphics measure;
         static float TextWidth(string s)
         {
-            float w = 0;
-            foreach (char c in s) w += c < 0x100 || (c >= 0xFF61 && c <= 0xFF9F) ? 7.2f : 11.5f;
-            return w;
+            if (s.Length == 0) return 0;
+            if (measure == null) { measure = Graphics.FromImage(new Bitmap(1, 1)); measure.PageUnit = GraphicsUnit.Pixel; }
+            return measure.MeasureString(s, GetFont(8, true)).Width;
         }
 
         // Title and notes head every page; each table follows with its column names and its rows. Columns keep the width
