@@ -496,7 +496,7 @@ namespace FarPoint.Win.Spread
             var ct = s.GetCellType(h.r, h.c);
             bool locked = s.Protect && s.Cells[h.r, h.c].Locked;
             if (ct is ButtonCellType && !locked) RaiseButton(s, h.r, h.c);
-            else if (ct is CheckBoxCellType && !locked && Editable(s)) Toggle(s, h.r, h.c);
+            else if (ct is CheckBoxCellType && !locked && Tickable(s)) Toggle(s, h.r, h.c);
             else if (ct is MultiOptionCellType mo && !locked && Editable(s))
             {
                 for (int i = 0; i < mo.Items.Length; i++)
@@ -633,7 +633,7 @@ namespace FarPoint.Win.Spread
             {
                 var ct = s.GetCellType(s.ActiveRowIndex, s.ActiveColumnIndex);
                 bool locked = s.Protect && s.Cells[s.ActiveRowIndex, s.ActiveColumnIndex].Locked;
-                if (ct is CheckBoxCellType && !locked && Editable(s)) { StartEdit(null, false); Toggle(s, s.ActiveRowIndex, s.ActiveColumnIndex); e.Handled = true; return; }
+                if (ct is CheckBoxCellType && !locked && Tickable(s)) { StartEdit(null, false); Toggle(s, s.ActiveRowIndex, s.ActiveColumnIndex); e.Handled = true; return; }
                 if (ct is ButtonCellType && !locked) { RaiseButton(s, s.ActiveRowIndex, s.ActiveColumnIndex); e.Handled = true; return; }
             }
             if (HandleKey(e.KeyData, false)) { e.Handled = true; Invalidate(); }
@@ -665,11 +665,14 @@ namespace FarPoint.Win.Spread
         public bool EditMode { get => editor != null; set { if (value) { var s = ActiveSheet; if (s != null && editor == null && CanEdit(s, s.ActiveRowIndex, s.ActiveColumnIndex)) StartEdit(null, false); } else EndEdit(); } }
         public void StopCellEditing() => EndEdit();
         static bool Editable(SheetView s) => s.OperationMode == OperationMode.Normal || s.OperationMode == OperationMode.RowMode;
+        // Check boxes take clicks in the row-selecting modes too (届け先印刷 ticks its rows in SingleSelect).
+        static bool Tickable(SheetView s) => s.OperationMode != OperationMode.ReadOnly;
         internal bool CanEdit(SheetView s, int r, int c)
         {
             if (s == null || r < 0 || c < 0 || r >= s.RowCount || c >= s.ColumnCount) return false;
             var ct = s.GetCellType(r, c) as BaseCellType;
             if (ct is ButtonCellType) return !(s.Protect && s.Cells[r, c].Locked);
+            if (ct is CheckBoxCellType) return Tickable(s) && !(s.Protect && s.Cells[r, c].Locked);
             if (!Editable(s)) return false;
             if (s.Protect && s.Cells[r, c].Locked) return false;
             if (ct != null && ct.Editor == EditorKind.None && !(ct is CheckBoxCellType)) return false;

@@ -246,9 +246,14 @@ Public Class SeasonJobsTest
         form.SetValue(New cls.Cls_GlovalValiable With {.gs_company = "S18", .gs_inidenpyo = "52", .gs_inidenpyoName = "TYPE52"})
         form.Show()
         Application.DoEvents()
-        Dim sheet = Find(Of FpSpread)(form, "fp_list").ActiveSheet
+        Dim grid = Find(Of FpSpread)(form, "fp_list")
+        Dim sheet = grid.ActiveSheet
         Assert.Equal(2, sheet.RowCount)
-        sheet.Cells(1, 0).Value = True
+        Dim cell = grid.GetCellRectangle(0, 0, 1, 0)
+        Dim click As New MouseEventArgs(MouseButtons.Left, 1, cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2, 0)
+        For Each name In {"OnMouseDown", "OnMouseUp"}
+            GetType(Control).GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {click})
+        Next
         sheet.Cells(1, 2).Value = "APPLE"
         WhenShown("frm_todoke_PrintJoken", Sub(con) Press(con, "btn_next"))
         Press(form, "cb_print")
