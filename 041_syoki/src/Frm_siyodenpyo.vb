@@ -97,6 +97,7 @@ Public Class Frm_siyodenpyo
             row("default_printer") = frmprt.printer_name
             row("prtname") = frmprt.paper_name
             row("papersizeno") = Val(frmprt.paperno)
+            dgv_list.Refresh()
         End If
         frmprt.Dispose()
     End Sub
