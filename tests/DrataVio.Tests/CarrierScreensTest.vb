@@ -135,10 +135,6 @@ Public Class CarrierScreensTest
 
     <Fact>
     Public Sub OwnTrackingNumberRangeIsSetOnTheScreenWithItsCheckDigits()
-        Dim added = {1, 10}.Where(Function(g) CInt(Db.Scalar("SELECT COUNT(*) FROM m_gyosya WHERE gyosya_cd = @p0", g)) = 0).ToArray()
-        For Each g In added
-            Db.Exec("INSERT INTO m_gyosya (gyosya_cd, gyosya_name) VALUES (@p0, @p1)", g, If(g = 1, "YAMATO", "YUBIN"))
-        Next
         Db.Exec("DELETE FROM m_ctrl_toiawase WHERE company_cd = 'CT1'")
         Db.Exec("INSERT INTO m_ctrl_toiawase (company_cd, gyosya_cd, syubetu) VALUES ('CT1', 1, '1')")
         Dim messages = AnswerYes("割当数と開始番号は一度入力すると修正できません。")
@@ -165,9 +161,6 @@ Public Class CarrierScreensTest
         Finally
             answering.Stop()
             Db.Exec("DELETE FROM m_ctrl_toiawase WHERE company_cd = 'CT1'")
-            For Each g In added
-                Db.Exec("DELETE FROM m_gyosya WHERE gyosya_cd = @p0", g)
-            Next
         End Try
     End Sub
 
