@@ -193,6 +193,9 @@ static class Fn
         F("t_cat", a => Nul(a) ? null : string.Concat(a.Select(Str)));
         F("t_convert", a => { var t = TT.Of((string)a[0]); if (t.IsStr && !((string)a[0]).Contains('(')) t.Len = 30; return ToDb(Conv(a[1], t, a.Length > 2 && a[2] != null ? (int)Num(a[2]) : -1)); });
         F("t_dt", a => DtStr(a[0]));
+        // A string compared with a number, as a number; one that is no number matches nothing (SQL Server's index seek
+        // seldom meets the rows that would fail its conversion).
+        F("t_num", a => a[0] is string s ? (decimal.TryParse(s.Trim() == "" ? "0" : s.Trim(), NumberStyles.Float, Inv, out var d) ? Norm(d) : null) : a[0]);
         F("t_getdate", a => DateTime.Now.ToString(DtFmt, Inv));
         F("t_getutcdate", a => DateTime.UtcNow.ToString(DtFmt, Inv));
         F("t_dateadd", a => Nul(a[1], a[2]) ? null : DtStr(Add(Part(a[0]), Num(a[1]), ToDate(a[2]).Value)));

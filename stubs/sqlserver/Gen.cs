@@ -371,6 +371,8 @@ partial class Session
         string l = Expr(a), r = Expr(b);
         if (at?.IsDate == true && bt?.IsDate != true) r = $"t_dt({r})";
         else if (bt?.IsDate == true && at?.IsDate != true) l = $"t_dt({l})";
+        else if (at?.IsStr == true && bt?.IsNum == true) l = $"t_num({l})"; // a number outranks a string: '001' = 1
+        else if (bt?.IsStr == true && at?.IsNum == true) r = $"t_num({r})";
         else if (at?.IsStr == true || bt?.IsStr == true) l += " COLLATE CI";
         return (l, r);
     }

@@ -11,22 +11,22 @@ Public Class YoteiKanryoTest
     End Function
 
     ''' <summary>An order line with its printed tracking number (and the dates it already has).</summary>
-    Private Shared Sub Order(denno As Integer, toiawase As String, yotei As Object, hasou As Object)
+    Private Shared Sub Order(denno As Integer, toiawase As String, yotei As Object, hasou As Object, Optional company As String = "241")
         For Each table In {"Buy", "Buy_detail", "buy_detail_syohin", "Print_status"}
-            Db.Exec("DELETE FROM " & table & " WHERE company_cd = '241' AND Denno = @p0", denno)
+            Db.Exec("DELETE FROM " & table & " WHERE company_cd = @p1 AND Denno = @p0", denno, company)
         Next
-        If CInt(Db.Scalar("SELECT COUNT(*) FROM m_company WHERE company_cd = '241'")) = 0 Then
-            Db.Exec("INSERT INTO m_company (company_cd, company_name) VALUES ('241', N'スキャン商会')")
+        If CInt(Db.Scalar("SELECT COUNT(*) FROM m_company WHERE company_cd = @p0", company)) = 0 Then
+            Db.Exec("INSERT INTO m_company (company_cd, company_name) VALUES (@p0, N'スキャン商会')", company)
         End If
-        Db.Exec("INSERT INTO Buy (company_cd, Denno, den_toroku_dt, Customer_id, Customer_name) VALUES ('241', @p0, '2024-05-01', 1, N'依頼花子')", denno)
+        Db.Exec("INSERT INTO Buy (company_cd, Denno, den_toroku_dt, Customer_id, Customer_name) VALUES (@p1, @p0, '2024-05-01', 1, N'依頼花子')", denno, company)
         Db.Exec("INSERT INTO Buy_detail (company_cd, Denno, den_toroku_dt, row_no, sort_no, Customer_id, Customer_name, syohin_id1, Syohin_su1, yotei_dt, hasou_dt, kibo_hi) " &
-                "VALUES ('241', @p0, '2024-05-01', 1, 1, 2, @p1, 'Y1', 2, @p2, @p3, @p3)", denno, "届先" & denno, yotei, hasou)
+                "VALUES (@p4, @p0, '2024-05-01', 1, 1, 2, @p1, 'Y1', 2, @p2, @p3, @p3)", denno, "届先" & denno, yotei, hasou, company)
         ' The line's insert trigger writes its Print_status row; the label print sets the tracking number on it.
-        Db.Exec("UPDATE Print_status SET Den_toiawase = @p1 WHERE company_cd = '241' AND Denno = @p0", denno, toiawase)
+        Db.Exec("UPDATE Print_status SET Den_toiawase = @p1 WHERE company_cd = @p2 AND Denno = @p0", denno, toiawase, company)
     End Sub
 
-    Private Shared Function Line(denno As Integer) As DataRow
-        Return Db.Rows("SELECT yotei_dt, hasou_dt, kibo_hi FROM Buy_detail WHERE company_cd = '241' AND Denno = @p0", denno).Rows(0)
+    Private Shared Function Line(denno As Integer, Optional company As String = "241") As DataRow
+        Return Db.Rows("SELECT yotei_dt, hasou_dt, kibo_hi FROM Buy_detail WHERE company_cd = @p1 AND Denno = @p0", denno, company).Rows(0)
     End Function
 
     ''' <summary>The reader types the number into the last row's first cell and ends it with Enter.</summary>
@@ -97,6 +97,14 @@ Public Class YoteiKanryoTest
         Assert.True(IsDBNull(Line(4)("hasou_dt")))
         Assert.True(IsDBNull(Line(4)("kibo_hi")))
         Assert.Equal(New Date(2024, 6, 1), CDate(Line(4)("yotei_dt")))
+    End Sub
+
+    <Fact>
+    Public Sub ScanFindsTheOrderOfACompanyCodeWithLeadingZeros()
+        ' The screen matches company_cd = 001 unquoted: the code is compared as a number.
+        Order(8, "001000000008", Nothing, Nothing, "001")
+        Assert.StartsWith("OK", ScanInto(Of YoteiKanryo.frm_hassou)("2024/06/13", "001000000008")(0))
+        Assert.Equal(New Date(2024, 6, 13), CDate(Line(8, "001")("hasou_dt")))
     End Sub
 
     <Fact>
