@@ -146,16 +146,6 @@ BEGIN
 END
 GO
 
--- The program's database deletes an order's lines with the order (FK_Buy_detail_Buy, on delete cascade): the screens delete only Buy.
-CREATE TRIGGER [dbo].[trg_delete_buy] ON [dbo].[Buy]
-AFTER DELETE
-AS
-BEGIN
-	SET NOCOUNT ON;
-	DELETE FROM Buy_detail WHERE EXISTS (SELECT 1 FROM deleted WHERE deleted.company_cd = Buy_detail.company_cd AND deleted.Denno = Buy_detail.Denno AND deleted.den_toroku_dt = Buy_detail.den_toroku_dt)
-END
-GO
-
 -- RegistX ALTERs this procedure (cls_update.5) with its body.
 CREATE PROCEDURE [dbo].[Ryosyusyo]
 	@com nvarchar(10)

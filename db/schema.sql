@@ -170,7 +170,9 @@ CREATE TABLE [dbo].[Buy_detail] (
 	[print_su_koguti] numeric(18, 0) NULL,
 	[print_dt] datetime NULL,
 	[su1_flg] nchar(1) NULL,
-	CONSTRAINT [PK_Buy_detail] PRIMARY KEY ([Denno], [den_toroku_dt], [row_no], [company_cd])
+	CONSTRAINT [PK_Buy_detail] PRIMARY KEY ([Denno], [den_toroku_dt], [row_no], [company_cd]),
+	-- The screens delete only Buy: an order's lines go with it.
+	CONSTRAINT [FK_Buy_detail_Buy] FOREIGN KEY ([Denno], [den_toroku_dt], [company_cd]) REFERENCES [dbo].[Buy] ([Denno], [den_toroku_dt], [company_cd]) ON DELETE CASCADE
 )
 GO
 

@@ -108,10 +108,26 @@ partial class Session
                     after.Add(() => { NonQuery($"CREATE UNIQUE INDEX {IndexName(table, nm, temp)} ON {Q(table)} ({cl})"); if (!temp) Meta("UQ", table, nm); });
                     break;
                 }
-            case ForeignKeyConstraintDefinition f: if (!temp && f.ConstraintIdentifier != null) after.Add(() => Meta("F", table, f.ConstraintIdentifier.Value)); break;
+            case ForeignKeyConstraintDefinition f: if (!temp && f.ConstraintIdentifier != null) after.Add(() => { Meta("F", table, f.ConstraintIdentifier.Value); Cascade(table, f); }); break;
             case CheckConstraintDefinition c: if (!temp && c.ConstraintIdentifier != null) after.Add(() => Meta("C", table, c.ConstraintIdentifier.Value)); break;
         }
     }
+
+    // ON DELETE / ON UPDATE CASCADE of a foreign key: SQLite triggers on the referenced table, named after the key.
+    void Cascade(string table, ForeignKeyConstraintDefinition f)
+    {
+        string name = f.ConstraintIdentifier.Value, parent = RealName(Base(f.ReferenceTableName));
+        var cols = f.Columns.Select(c => Q(c.Value)).ToList();
+        var refs = f.ReferencedTableColumns.Select(c => Q(c.Value)).ToList();
+        if (ReadCols(parent, out var pk).Count == 0) return;
+        if (refs.Count == 0) refs = pk.Select(Q).ToList();
+        var match = string.Join(" AND ", cols.Select((c, i) => $"{Q(table)}.{c} = OLD.{refs[i]}"));
+        if (f.DeleteAction == DeleteUpdateAction.Cascade)
+            NonQuery($"CREATE TRIGGER {Q("__fkd_" + name)} AFTER DELETE ON {Q(parent)} BEGIN DELETE FROM {Q(table)} WHERE {match}; END");
+        if (f.UpdateAction == DeleteUpdateAction.Cascade)
+            NonQuery($"CREATE TRIGGER {Q("__fku_" + name)} AFTER UPDATE OF {string.Join(", ", refs)} ON {Q(parent)} BEGIN UPDATE {Q(table)} SET {string.Join(", ", cols.Select((c, i) => $"{c} = NEW.{refs[i]}"))} WHERE {match}; END");
+    }
+    void DropCascade(string name) { NonQuery($"DROP TRIGGER IF EXISTS {Q("__fkd_" + name)}"); NonQuery($"DROP TRIGGER IF EXISTS {Q("__fku_" + name)}"); }
 
     List<ColDef> ReadCols(string table, out List<string> pk)
     {
@@ -252,6 +268,7 @@ partial class Session
                             if (kind == "D") Rebuild(table, (cols, pk) => { foreach (var c in cols) if (c.Name.Equals(col, StringComparison.OrdinalIgnoreCase)) c.Default = null; });
                             if (kind == "K") Rebuild(table, (cols, pk) => pk.Clear());
                             if (kind == "UQ") NonQuery($"DROP INDEX IF EXISTS {IndexName(table, nm)}");
+                            if (kind == "F") DropCascade(nm);
                             NonQuery("DELETE FROM __meta WHERE tbl=@P0 AND name=@P1", new() { table, nm });
                         }
                     }
@@ -272,6 +289,7 @@ partial class Session
                     var tab = Tab(o);
                     if (!tab.StartsWith("temp.") && !Exists(Base(o)) || tab.StartsWith("temp.") && ObjectId(Base(o)) == null)
                     { if (dt.IsIfExists) continue; throw new SqlError(3701, $"Cannot drop the table '{Base(o)}', because it does not exist or you do not have permission."); }
+                    if (!tab.StartsWith("temp.")) foreach (var fk in Query("SELECT name FROM __meta WHERE kind='F' AND tbl=@P0", new() { Base(o) }).Rows) DropCascade((string)fk[0]);
                     NonQuery("DROP TABLE " + tab);
                     if (!tab.StartsWith("temp.")) NonQuery("DELETE FROM __meta WHERE tbl=@P0", new() { Base(o) });
                 }

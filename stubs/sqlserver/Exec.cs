@@ -37,7 +37,8 @@ partial class Session
         finally { F = save; }
     }
 
-    // Runs statements; top-level errors are reported and end the batch, inside TRY they propagate.
+    // Runs statements; top-level errors are reported and the batch goes on with the next statement, as SQL Server's
+    // statement-level errors do, except those that end the batch (conversion, unknown object or column); inside TRY they propagate.
     bool Run(IEnumerable<TSqlStatement> list, bool report)
     {
         foreach (var s in list)
@@ -49,6 +50,7 @@ partial class Session
             {
                 Error(e);
                 if (s is CreateTableStatement || s is AlterTableStatement || s is InsertStatement || s is CreateIndexStatement || e is SqliteException { SqliteErrorCode: 19 }) continue;
+                if (e is SqlError or SqliteException && ErrorNo is not (245 or 8114 or 208 or 207 or 137 or 8000)) continue;
                 return false;
             }
         }

@@ -253,6 +253,8 @@ partial class Session
         if (m.Contains("NOT NULL constraint failed")) return (515, "Cannot insert the value NULL into column. " + m, 16);
         if (m.Contains("no such table")) return (208, "Invalid object name " + m[(m.IndexOf(':') + 1)..].Trim() + ".", 16);
         if (m.Contains("no such column")) return (207, "Invalid column name " + m[(m.IndexOf(':') + 1)..].Trim() + ".", 16);
+        if (m.StartsWith("Conversion failed")) return (245, m, 16);
+        if (m.StartsWith("Error converting")) return (8114, m, 16);
         if (m.Contains("already exists")) return (2714, "There is already an object named in the database. " + m, 16);
         return (50000, m, 16);
     }

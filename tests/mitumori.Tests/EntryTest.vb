@@ -109,6 +109,8 @@ Public Class EntryTest
             Press(frm, "cb_delete")
         End Using
         Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM t_mitumori_h WHERE company_cd = '875'")))
+        ' Its lines go with it (FK_t_mitumori_d_t_mitumori_h, on delete cascade).
+        Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM t_mitumori_d WHERE company_cd = '875'")))
     End Sub
 
     <Fact>
