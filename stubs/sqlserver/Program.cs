@@ -77,8 +77,11 @@ static class Program
                     if (type == 0x12) { t.PreloginReply(); continue; }
                     if (type == 0x10) { s = Login(t, data); if (s == null) break; continue; }
                     if (s == null) break;
-                    if (t.Reset) s.ResetState();
-                    s.Handle(type, data);
+                    lock (s.Gate)
+                    {
+                        if (t.Reset) s.ResetState();
+                        s.Handle(type, data);
+                    }
                     t.Flush();
                 }
             }
@@ -86,7 +89,7 @@ static class Program
         catch (IOException) { }
         catch (SocketException) { }
         catch (Exception e) { Console.Error.WriteLine(e); }
-        finally { s?.Close(); }
+        finally { if (s != null) lock (s.Gate) s.Close(); }
     }
 
     static Session Login(Tds t, byte[] d)

@@ -21,6 +21,8 @@ partial class Session
     public string DbName, LoginDb;
     public int TranCount;
     bool txOpen; // the SQLite transaction starts at the first write, so reads hold no lock (read committed)
+    public readonly object Gate = new(); // held while this session's connection runs a request or another session's write
+    List<(string sql, List<object> args)> foreign = new(); // other sessions' writes run inside this session's transaction
     long tranId = 1;
     public long RowCount, LastIdentity;
     public int ErrorNo;
@@ -61,14 +63,14 @@ partial class Session
 
     public void Close()
     {
-        try { if (txOpen) Raw("ROLLBACK"); } catch { }
+        try { if (txOpen) { Raw("ROLLBACK"); txOpen = false; TranCount = 0; Replay(); } } catch { }
         Db?.Dispose();
         lock (Program.Sessions) Program.Sessions.Remove(Spid);
     }
 
     public void ResetState()
     {
-        if (TranCount > 0) { try { if (txOpen) Raw("ROLLBACK"); } catch { } TranCount = 0; txOpen = false; }
+        if (TranCount > 0) { try { if (txOpen) Raw("ROLLBACK"); } catch { } TranCount = 0; txOpen = false; Replay(); }
         F = new Frame(); NoCount = false; FmtOnly = false; bulkTable = null;
         if (!DbName.Equals(LoginDb, StringComparison.OrdinalIgnoreCase)) Open(LoginDb);
         else { foreach (var t in Scalar<string>("SELECT group_concat(name, char(1)) FROM temp.sqlite_master WHERE type='table'")?.Split('\u0001') ?? new string[0]) Raw($"DROP TABLE temp.{Q(t)}"); }
@@ -273,12 +275,39 @@ partial class Session
     {
         if (TranCount == 0) throw new SqlError(3902, "The COMMIT TRANSACTION request has no corresponding BEGIN TRANSACTION.");
         TranCount = all ? 0 : TranCount - 1;
-        if (TranCount == 0) { if (txOpen) Raw("COMMIT"); txOpen = false; T.EnvChangeBytes(9, new byte[0], BitConverter.GetBytes(tranId)); }
+        if (TranCount == 0) { if (txOpen) Raw("COMMIT"); txOpen = false; foreign.Clear(); T.EnvChangeBytes(9, new byte[0], BitConverter.GetBytes(tranId)); }
     }
     public void Rollback()
     {
         if (TranCount == 0) throw new SqlError(3903, "The ROLLBACK TRANSACTION request has no corresponding BEGIN TRANSACTION.");
-        TranCount = 0; if (txOpen) Raw("ROLLBACK"); txOpen = false; T.EnvChangeBytes(10, new byte[0], BitConverter.GetBytes(tranId));
+        TranCount = 0; if (txOpen) Raw("ROLLBACK"); txOpen = false; Replay(); T.EnvChangeBytes(10, new byte[0], BitConverter.GetBytes(tranId));
+    }
+
+    // SQL Server lets a connection write its rows while another connection's transaction is open; SQLite has one writer.
+    // A write outside a transaction, while another session of the database holds its transaction open, runs on that
+    // session's connection inside its transaction, and is run again if that transaction rolls back.
+    Session Holder(string sql)
+    {
+        if (TranCount > 0 || sql.Contains("temp.") || !System.Text.RegularExpressions.Regex.IsMatch(sql, @"^\s*(INSERT|UPDATE|DELETE)\b", System.Text.RegularExpressions.RegexOptions.IgnoreCase)) return null;
+        Session o;
+        lock (Program.Sessions) o = Program.Sessions.Values.FirstOrDefault(x => x != this && x.txOpen && x.DbName.Equals(DbName, StringComparison.OrdinalIgnoreCase));
+        if (o == null || SQLitePCL.raw.sqlite3_get_autocommit(Db.Handle) == 0 || Scalar<long>("SELECT count(*) FROM temp.sqlite_master WHERE type='trigger'") > 0) return null;
+        return o;
+    }
+    int? Foreign(string sql, List<object> args)
+    {
+        lock (Gate)
+        {
+            if (!txOpen) return null;
+            using var c = Cmd(sql, args); var n = c.ExecuteNonQuery();
+            foreign.Add((sql, args?.ToList()));
+            return n;
+        }
+    }
+    void Replay()
+    {
+        var l = foreign; foreign = new();
+        foreach (var (sql, a) in l) try { NonQuery(sql, a); } catch (Exception e) { Console.Error.WriteLine(e.Message); }
     }
 
     // --- SQLite access ---
@@ -308,7 +337,11 @@ partial class Session
         using var c = Cmd(sql, args); var v = c.ExecuteScalar();
         return v == null || v is DBNull ? default : (T2)Convert.ChangeType(v, typeof(T2));
     }
-    public int NonQuery(string sql, List<object> args = null) { using var c = Cmd(sql, args); return c.ExecuteNonQuery(); }
+    public int NonQuery(string sql, List<object> args = null)
+    {
+        if (Holder(sql)?.Foreign(sql, args) is int n) return n;
+        using var c = Cmd(sql, args); return c.ExecuteNonQuery();
+    }
 
     // Runs a query and reads its rows, typed by hints, declared column types and values.
     public ResultSet Query(string sql, List<object> args, List<TT> hints = null, List<string> names = null)

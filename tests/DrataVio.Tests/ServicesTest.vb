@@ -48,6 +48,23 @@ Public Class ServicesTest
     End Sub
 
     <Fact>
+    Public Sub TwoLabelsQueuedInOneTransactionGetTwoNumbers()
+        ' 021's label queue takes each label's number inside its transaction, after the label before it is written;
+        ' the range is moved on over another connection meanwhile. 10000000003 mod 7 = 0.
+        SetRange("100000000015", "100000000030", "100000000015", "", "")
+        Db.Exec("DELETE FROM KronekoB2")
+        Db.Exec("DELETE FROM User_DenType WHERE company_cd = '001' AND dentype = '143'")
+        Db.Exec("INSERT INTO User_DenType (username, company_cd, dentype, denname, hyoji_flg, syoki_flg, left_margin, top_margin, default_printer, prtname) VALUES (SYSTEM_USER, '001', '143', N'送り状', '1', '1', 0, 0, 'PDF', 'A4')")
+        Db.Exec("UPDATE m_company SET lcd = '031234' WHERE company_cd = '001'")
+        Dim messages = Dialogs.CollectMessages()
+        Dim result = print.mod_den.f_get_print_exe("143", New print.str_print With {.zip = "5300001"}, New print.str_print, New print.str_syohin_print, 2, False, False, "001", New cls.Cls_PrintJoken)
+        Assert.Empty(messages)
+        Assert.Equal("ok", result)
+        Assert.Equal({"100000000015", "100000000026"}, Db.Rows("SELECT Den_toiawase FROM KronekoB2 ORDER BY auto_no").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+        Assert.Equal("100000000030", Db.Scalar("SELECT toiawase FROM m_ctrl_toiawase WHERE company_cd = '001' AND gyosya_cd = 1 AND syubetu = '1'"))
+    End Sub
+
+    <Fact>
     Public Sub NoRangeForTheCarrierGivesNoNumber()
         Db.Exec("DELETE FROM m_ctrl_toiawase WHERE company_cd = '001'")
         Assert.Null(TakeNumber("143"))
