@@ -262,8 +262,8 @@ Partial Public Class frm_uketuke
         li_count = m_ZipObj.FindCity(m_TelNo, True, p_Ken, p_Option)
 
         If (0 < li_count) Then
-            ' Row 0 holds the city, row 1 the postal code and row 2 the kana, with one column per
-            ' match.
+            ' Row 0 holds the city's code (CityGetInfo gives the code first), row 1 its name and
+            ' row 2 the kana, with one column per match.
             ReDim Me.m_CityList(2, li_count - 1)
             Dim tsmi(li_count - 1) As ToolStripMenuItem
             For li_start = 0 To li_count - 1
@@ -275,7 +275,7 @@ Partial Public Class frm_uketuke
                 '//コンテキストメニュー項目の生成
                 Dim tsmi_in As New ToolStripMenuItem
                 ' The index is padded to two digits, so the menu text has the form "05 : "
-                ' followed by the postal code.
+                ' followed by the city's name.
                 tsmi_in.Text = li_start.ToString.PadLeft(2, "0") & " : " & zip_cd
 
                 'イベント追加

@@ -221,7 +221,7 @@ Partial Public Class frm_uketuke
         Dim parts() As String = CType(sender, ToolStripMenuItem).Text.Split(" "c)
         If parts(0) = "" Then Exit Sub
         is_IraiCity = parts(0)
-        Uc_header1.SetValue(0, "customer_add2", m_CityList(0, CInt(parts(0))))
+        Uc_header1.SetValue(0, "customer_add2", m_CityList(1, CInt(parts(0))))
         is_IraiTown = ""
     End Sub
 
@@ -250,7 +250,7 @@ Partial Public Class frm_uketuke
         Dim parts() As String = CType(sender, ToolStripMenuItem).Text.Split(" "c)
         If parts(0) = "" Then Exit Sub
         Uc_detail1.SetValue(row, "is_todokeCity", parts(0))
-        Uc_detail1.SetValue(row, "customer_add2", m_CityList(0, CInt(parts(0))))
+        Uc_detail1.SetValue(row, "customer_add2", m_CityList(1, CInt(parts(0))))
         Uc_detail1.SetValue(row, "is_todokeTown", "")
     End Sub
 

@@ -39,6 +39,25 @@ Public Class OrderTest
         End Using
     End Sub
 
+    ''' <summary>The sender's city menu (the postal-code dictionary's cities of the prefecture the phone number gave) puts the chosen city's name into the address.</summary>
+    <Fact>
+    Public Sub CityMenuPutsTheCitysName()
+        GallaNo.DBEZip.ZipDB.DicFolder = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Tel辞書", "市外市内局番・郵便番号辞書")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = OpenNew("3H1")
+            Dim head = Ui.Find(Of GcMultiRow)(form, "Uc_header1")
+            Ui.Click(head, 0, "cb_new")
+            Ui.Type(head, 0, "customer_tel", "03-3211-1111")
+            head.CurrentCellPosition = New CellPosition(0, "customer_add1")
+            Assert.Equal("東京都", head.GetValue(0, "customer_add1"))
+            head.CurrentCellPosition = New CellPosition(0, "customer_add2")
+            Dim menu = DirectCast(form.GetType().GetProperty("cm_Iraicity", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), ContextMenuStrip)
+            menu.Items.Cast(Of ToolStripItem).First(Function(i) i.Text.EndsWith("新宿区")).PerformClick()
+            menu.Hide()
+            Assert.Equal("新宿区", head.GetValue(0, "customer_add2"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub NewOrderWithNewSenderAndRecipientIsSaved()
         Dim messages = Dialogs.CollectMessages()
