@@ -82,6 +82,9 @@ Partial Public Class frm_uketuke
             If PrintDenpyo(buy, buydetail, joken) = False Then Exit Sub
             If joken.PreviewFlg = False AndAlso frm_denprint.ue_update(buydetail, joken) = False Then Exit Sub
         Next
+
+        '送り状印刷後、再表示
+        ue_query(Convert.ToInt64(txt_no.Text), txt_uke_dt.Text, ClsGloval.gs_company, 0)
     End Sub
 
     ''' <summary>
