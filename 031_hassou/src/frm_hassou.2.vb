@@ -46,10 +46,6 @@ Partial Public Class frm_hassou
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        ' The form stays hidden while it is maximized and the saved column layout is applied, so
-        ' the user does not see it resize.
-        Me.Visible = False
-
         If Mod_variable.ClsGloval.gs_zoom = True Then
             Me.GcResize1.AllowResize = True  'これで画面解像度が変更になっても対応されます。
         Else
@@ -78,8 +74,6 @@ Partial Public Class frm_hassou
 
         Me.ColumnConditionSet()
         Me.InitialSetup()
-
-        Me.Visible = True
 
         '-----入力チェック-----
         Dim ctl As Object

@@ -53,6 +53,7 @@ Public Class HassouTest
         Assert.Equal(day, CDate(Db.Scalar("SELECT hasou_dt FROM Buy_detail WHERE company_cd = '325'")))
     End Sub
 
+    ''' <summary>Opened as the menu opens it (modal, not maximised beforehand), the Yamato button shows once Load has run and takes the service's ship date.</summary>
     <Fact>
     Public Sub YamatoServiceWorkDateBecomesTheShipDate()
         SlipPrintTest.Order("371", 37101, "101", "YAMATO TODOKE")
@@ -75,10 +76,17 @@ Public Class HassouTest
             server.StandardOutput.ReadLine()
             settings("DrataVio_jp_co_sollatecyamato_inter_consistent2_ClientReceptionService") = "http://127.0.0.1:" & port & "/consistent2/cts"
             Dim messages = Dialogs.CollectMessages()
-            Using form = Open("371")
-                Assert.True(Ui.Find(Of Button)(form, "cb_sollatec").Visible)
-                Ui.Press(form, "cb_sollatec")
+            Dim shown As Boolean
+            Using form As New hassou.frm_hassou
+                form.SetValue(Ui.Glovals("371"))
+                Ui.OnShown("frm_hassou", Sub(f)
+                                             shown = Ui.Find(Of Button)(f, "cb_sollatec").Visible
+                                             Ui.Press(f, "cb_sollatec")
+                                             f.Close()
+                                         End Sub)
+                form.ShowDialog()
             End Using
+            Assert.True(shown)
             Assert.Empty(messages)
         Finally
             settings("DrataVio_jp_co_sollatecyamato_inter_consistent2_ClientReceptionService") = url
