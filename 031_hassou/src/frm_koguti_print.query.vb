@@ -22,7 +22,7 @@ Partial Public Class frm_koguti_print
             Dim btn As New FarPoint.Win.Spread.CellType.ButtonCellType
             btn.Text = dr("Denno").ToString.PadLeft(6, "0"c) & "-" & dr("sort_no").ToString.PadLeft(3, "0"c)
             fps_list.Cells(row, 1).CellType = btn
-            fps_list.Cells(row, 1).Value = btn.Text
+            fps_list.Cells(row, 1).Locked = False
             fps_list.Cells(row, 2).Value = dr("den_toroku_dt")
             fps_list.Cells(row, 3).Value = BlankCheckValue(dr("irai_name"), TypeS.TypeString)
             fps_list.Cells(row, 4).Value = BlankCheckValue(dr("todoke_name"), TypeS.TypeString)

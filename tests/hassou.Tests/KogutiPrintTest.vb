@@ -36,4 +36,25 @@ Public Class KogutiPrintTest
         Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM PrintKoguti WHERE username = SYSTEM_USER")))
     End Sub
 
+    <Fact>
+    Public Sub OrderNumberButtonOpensTheOrder()
+        SlipPrintTest.Order("3H2", 32602, "101", "KOGUTI ORDER")
+        Db.Exec("UPDATE User_DenType SET dentype_koguti = '108' WHERE company_cd = '3H2'")
+        Dim messages = Dialogs.CollectMessages()
+        Dim opened As String = Nothing
+        ProgramSettings.PointAtTestDatabase("hassou", "TAKUHAIPConnectionString")
+        Using form As New hassou.frm_koguti_print
+            form.SetValue(Ui.Glovals("3H2"))
+            form.WindowState = FormWindowState.Maximized
+            form.Show()
+            Application.DoEvents()
+            Ui.OnShown("frm_uketuke", Sub(order)
+                                          opened = Ui.Find(Of Control)(order, "txt_no").Text
+                                          order.Hide()
+                                      End Sub)
+            Ui.ClickCell(Ui.Find(Of FpSpread)(form, "fp_list"), 0, 1)
+        End Using
+        Assert.Equal("032602", opened)
+    End Sub
+
 End Class
