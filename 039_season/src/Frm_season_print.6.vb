@@ -147,7 +147,7 @@ Partial Public Class Frm_season_print
             End If
 
             Dim savename As String = ""
-            savename = "お客様データ"
+            savename = "お客様データ.csv"
 
             Try
                 Dim export As New cmn.ClsExport

@@ -2,8 +2,10 @@
 Public Module Dialogs
 
     ''' <summary>Once the file dialog is up, sets its file name and presses its OK button (Save/Open); a message
-    ''' box the dialog shows first (a remembered folder that is gone) is answered with OK.</summary>
-    Public Sub AnswerFileDialog(fileName As String)
+    ''' box the dialog shows first (a remembered folder that is gone) is answered with OK. Returns the list that
+    ''' gets the file name the dialog proposed.</summary>
+    Public Function AnswerFileDialog(fileName As String) As List(Of String)
+        Dim proposed As New List(Of String)
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault()
@@ -12,14 +14,15 @@ Public Module Dialogs
                                If Not f.GetType().FullName.Contains("DialogForm") Then Return
                                t.Stop()
                                For Each c As Control In f.Controls
-                                   If TypeOf c Is ComboBox AndAlso DirectCast(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then c.Text = fileName
+                                   If TypeOf c Is ComboBox AndAlso DirectCast(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then proposed.Add(c.Text) : c.Text = fileName
                                Next
                                For Each c As Control In f.Controls
                                    If TypeOf c Is Button AndAlso (c.Text = "Save" OrElse c.Text = "Open" OrElse c.Text = "OK") Then DirectCast(c, Button).PerformClick() : Exit For
                                Next
                            End Sub
         t.Start()
-    End Sub
+        Return proposed
+    End Function
 
     Private messageTimer As Timer
 

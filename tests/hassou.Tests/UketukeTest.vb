@@ -193,7 +193,7 @@ Public Class UketukeTest
                                                                  End Sub, paid:=True)
     End Sub
 
-    ''' <summary>F12 送り状印刷: after the condition dialog the slips of the order's lines go to the printer and the lines are marked printed.</summary>
+    ''' <summary>F12 送り状印刷: after the condition dialog the slips of the order's lines go to the printer and the lines are marked printed; the order shown again keeps them so on the next save.</summary>
     <Fact>
     Public Sub SlipsOfTheOrderArePrintedAndMarked()
         TwoLineOrder("340", "SECOND TODOKE")
@@ -206,6 +206,7 @@ Public Class UketukeTest
         Using form = OpenThroughSelector("340")
             Ui.OnShown("frm_PrintJoken", Sub(joken) Ui.Press(joken, "btn_next"))
             Ui.Press(form, "cb_print")
+            Ui.Press(form, "cb_save")
         End Using
         Assert.True(Printed.PdfWith(started, "530-0340") IsNot Nothing, String.Join(" | ", messages))
         Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM Buy_detail WHERE company_cd = '340' AND print_flg = '1' AND print_dt IS NOT NULL")))
@@ -279,18 +280,19 @@ Public Class UketukeTest
     <Fact>
     Public Sub SearchedOrdersAreExported()
         Dim messages = Dialogs.CollectMessages()
-        IO.File.Delete("注文データ")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xlsx")
         Using form = SearchList("346", "EX346")
             Ui.OnShown("Frm_exportSelect", Sub(choice) Ui.Press(choice, "cb_ok"))
+            Dialogs.AnswerFileDialog(file)
             Ui.Press(form, "cb_export")
         End Using
-        Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo("注文データ"))
+        Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
             Dim sheet = pkg.Workbook.Worksheets(1)
             Dim cells = sheet.Cells(1, 1, sheet.Dimension.Rows, sheet.Dimension.Columns).Select(Function(c) CStr(c.Value))
             Assert.Contains("EX346", cells)
             Assert.Contains("届先太郎", cells)
         End Using
-        IO.File.Delete("注文データ")
+        IO.File.Delete(file)
     End Sub
 
     ''' <summary>The fee is the prefecture's band for the line's weight (unit weight x quantity); the amount is quantity x unit price; the footer sums amounts and fees.</summary>

@@ -84,12 +84,14 @@ Public Class CustomerTest
     <Fact>
     Public Sub ListIsWrittenToExcel()
         Db.Exec("INSERT INTO Customer (Customer_id, company_cd, Customer_name, Customer_kana, non_search_flg, send_flg) VALUES (1, '848', N'出力太郎848', N'ｼｭﾂﾘｮｸ', '0', '1')")
-        Dim file = IO.Path.Combine(Environment.CurrentDirectory, "お客様データ")
-        IO.File.Delete(file)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xlsx")
         Dim messages = Dialogs.CollectMessages()
+        Dim proposed As List(Of String)
         Using form = SearchAll("848")
+            proposed = Dialogs.AnswerFileDialog(file)
             MasterTest.Press(form, "cb_export")
         End Using
+        Assert.Equal({"お客様データ"}, proposed)
         Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
             Dim sheet = pkg.Workbook.Worksheets(1)
             Assert.Contains(Enumerable.Range(1, sheet.Dimension.Columns), Function(c) CStr(sheet.Cells(2, c).Value) = "出力太郎848")

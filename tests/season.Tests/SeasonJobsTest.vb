@@ -220,21 +220,22 @@ Public Class SeasonJobsTest
     <Fact>
     Public Sub CsvOutputHoldsEveryListedCustomerTickedOrNot()
         Company("S17", "998", "SATO", "KATO")
-        Dim file = IO.Path.Combine(Environment.CurrentDirectory, "お客様データ")
-        IO.File.Delete(file)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".csv")
         Dim messages = Dialogs.CollectMessages()
+        Dim proposed As List(Of String)
         Using form = Open("S17", season.EnumMenuKbn.cu, "お客様名簿印刷")
             Press(form, "cb_off")
             Assert.Equal("CSVデータ出力", Find(Of Button)(form, "cb_export").Text)
+            proposed = Dialogs.AnswerFileDialog(file)
             Press(form, "cb_export")
         End Using
         Assert.Empty(messages)
-        Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
-            Dim ws = pkg.Workbook.Worksheets(1)
-            Assert.Equal("お客様名", ws.Cells(1, 1).Text)
-            Assert.Equal({"KATO", "SATO"}, {ws.Cells(2, 1).Text, ws.Cells(3, 1).Text}.OrderBy(Function(x) x).ToArray())
-            Assert.Equal("", ws.Cells(4, 1).Text)
-        End Using
+        Assert.Equal({"お客様データ.csv"}, proposed)
+        Dim lines = IO.File.ReadAllLines(file, System.Text.Encoding.GetEncoding("Shift_JIS"))
+        IO.File.Delete(file)
+        Assert.Equal(3, lines.Length)
+        Assert.StartsWith("お客様名,ｶﾅ,", lines(0))
+        Assert.Equal({"KATO", "SATO"}, lines.Skip(1).Select(Function(l) l.Split(","c)(0)).OrderBy(Function(x) x).ToArray())
     End Sub
 
     <Fact>

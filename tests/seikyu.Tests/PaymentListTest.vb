@@ -97,8 +97,8 @@ Public Class PaymentListTest
         InvoiceTest.Company("893")
         InvoiceTest.Invoice("893", 1, 1001, 1000, 500, "0", True, "002")
         Dim messages = Dialogs.CollectMessages()
-        Dim file = IO.Path.Combine(Environment.CurrentDirectory, "入金データ")
-        If IO.File.Exists(file) Then IO.File.Delete(file)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xlsx")
+        Dialogs.AnswerFileDialog(file)
         Using form As New seikyu.Frm_entry_nyukin
             form.SetValue(CObj(InvoiceTest.Gloval("893")))
             form.Show()
