@@ -84,7 +84,10 @@ Partial Public Class frm_uketuke
             buys.Add(buy)
             buydetails.Add(buydetail)
         Next
-        PrintSlips(buys.ToArray, buydetails.ToArray, joken, ClsGloval)
+        If PrintSlips(buys.ToArray, buydetails.ToArray, joken, ClsGloval) = False Then Exit Sub
+
+        '送り状印刷後、再表示
+        ue_query(Convert.ToInt64(txt_no.Text), txt_uke_dt.Text, ClsGloval.gs_company, 0)
     End Sub
 
     ''' <summary>
