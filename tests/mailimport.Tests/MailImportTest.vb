@@ -279,7 +279,7 @@ Public Class MailImportTest
         Assert.Equal("1", Db.Scalar("SELECT imp_flg FROM amazon_report WHERE report_id = 'R100'").ToString)
     End Sub
 
-    Friend Shared Function PdfSince(started As Date) As String
+    Private Shared Function PdfSince(started As Date) As String
         Dim dirs = {IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "/var/spool/cups-pdf/ANONYMOUS"}
         For i = 1 To 300
             Dim found = dirs.Where(AddressOf IO.Directory.Exists).SelectMany(Function(d) IO.Directory.GetFiles(d, "*.pdf")).

@@ -11,7 +11,7 @@ Public Class OrderCheckTabTest
     Private ReadOnly messages As List(Of String)
 
     Public Sub New()
-        Db.Exec("DELETE FROM t_import_mail; DELETE FROM Buy WHERE company_cd = '001'; DELETE FROM Buy_detail WHERE company_cd = '001'; DELETE FROM m_syohin WHERE company_cd = '001' AND syohin_cd IN ('A1', 'B1')")
+        Db.Exec("DELETE FROM t_import_mail; DELETE FROM Buy WHERE company_cd = '001'; DELETE FROM Buy_detail WHERE company_cd = '001'; DELETE FROM m_syohin WHERE company_cd = '001' AND syohin_cd IN ('RK1', 'RK2')")
         Dim map = {({"irai_id", "2", ""}), ({"irai_name", "0", "依頼主氏名"}), ({"irai_zip", "0", "依頼主郵便番号"}), ({"irai_add1", "0", "依頼主住所1"}),
                    ({"irai_tel", "0", "依頼主電話番号"}), ({"seikyu_cd", "1", ""}), ({"todoke_id", "3", ""}), ({"syohin_cd", "0", "商品コード"}),
                    ({"syohin_name", "0", "商品名"}), ({"syohin_tanka", "0", "単価"}), ({"syohin_su", "0", "数量"}), ({"syohin_amount", "1", ""})}
@@ -19,7 +19,7 @@ Public Class OrderCheckTabTest
             Db.Exec("INSERT INTO t_import_mail (col_name, kotei_flg, item_name, kotei_val, company_cd, maifilter) VALUES (@p0, @p1, @p2, '', '001', 'MAIL')", m(0), m(1), m(2))
         Next
         Db.Exec("INSERT INTO t_import_mail (col_name, kotei_flg, item_name, kotei_val, company_cd, maifilter) VALUES ('dentype', '1', '', '101', '001', 'MAIL')")
-        Db.Exec("INSERT INTO m_syohin (company_cd, syohin_cd, syohin_name, serchcd) VALUES ('001', 'A1', N'りんご', 'A1'), ('001', 'B1', N'みかん', 'B1')")
+        Db.Exec("INSERT INTO m_syohin (company_cd, syohin_cd, syohin_name, serchcd) VALUES ('001', 'RK1', N'りんご', 'RK1'), ('001', 'RK2', N'みかん', 'RK2')")
         Db.Exec("DELETE FROM User_DenType WHERE company_cd = '001' AND dentype = 101")
         Db.Exec("INSERT INTO User_DenType (username, company_cd, dentype, denname, hyoji_flg, denflg, syoki_flg, left_margin, top_margin, default_printer, prtname) VALUES (SYSTEM_USER, '001', 101, N'宅急便', '1', '1', '1', 0, 0, 'PDF', 'A4')")
         messages = Dialogs.CollectMessages()
@@ -56,22 +56,22 @@ Public Class OrderCheckTabTest
     Private Shared Sub Import(form As Form, button As String, ParamArray orders()() As String)
         Dim csv = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".csv")
         IO.File.WriteAllLines(csv, {"依頼主氏名,依頼主郵便番号,依頼主住所1,依頼主電話番号,商品コード,商品名,単価,数量"}.Concat(
-            orders.Select(Function(o) o(0) & ",5300001,大阪府大阪市北区2-2,06-3333-4444," & o(1) & "," & If(o(1) = "A1", "りんご", "みかん") & ",500,2")), Text.Encoding.GetEncoding("Shift_JIS"))
+            orders.Select(Function(o) o(0) & ",5300001,大阪府大阪市北区2-2,06-3333-4444," & o(1) & "," & If(o(1) = "RK1", "りんご", "みかん") & ",500,2")), Text.Encoding.GetEncoding("Shift_JIS"))
         Dialogs.AnswerFileDialog(csv)
         Press(form, button)
     End Sub
 
     Private Shared Function Opened() As mailimport.Frm_mailImport
         Dim form = Open()
-        Import(form, "cb_rakuten_import", {"楽天花子", "A1"}, {"楽天次郎", "B1"})
+        Import(form, "cb_rakuten_import", {"楽天花子", "RK1"}, {"楽天次郎", "RK2"})
         Return form
     End Function
 
     <Fact>
     Public Sub RakutenAndCrossMallCsvOrdersAreImportedIntoTheList()
         Using form = Open()
-            Import(form, "cb_rakuten_import", {"楽天花子", "A1"}, {"楽天次郎", "B1"})
-            Import(form, "Button3", {"モール三郎", "A1"})
+            Import(form, "cb_rakuten_import", {"楽天花子", "RK1"}, {"楽天次郎", "RK2"})
+            Import(form, "Button3", {"モール三郎", "RK1"})
             Assert.Equal(3, List(form).RowCount)
             Assert.Equal("モール三郎", List(form).Cells(0, 10).Value)
         End Using
@@ -107,7 +107,7 @@ Public Class OrderCheckTabTest
         Using form = Opened()
             Find(Of RadioButton)(form, "rb_syohin").Checked = True
             Dim combo = Find(Of ComboBox)(form, "cmb_syohin")
-            combo.SelectedIndex = combo.Items.Cast(Of Object).ToList.FindIndex(Function(i) i.ToString.Contains("みかん"))
+            combo.SelectedIndex = combo.Items.Cast(Of Object).ToList.FindIndex(Function(i) i.ToString.StartsWith("RK2"))
             Assert.Equal(1, List(form).RowCount)
             Assert.Equal("楽天次郎", List(form).Cells(0, 10).Value)
         End Using
@@ -147,6 +147,18 @@ Public Class OrderCheckTabTest
         Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM Buy_detail WHERE company_cd = '001'")))
     End Sub
 
+    ''' <summary>The PDF printed since the moment given that holds the text (other programs print at the same time).</summary>
+    Private Shared Function PdfWith(since As Date, text As String) As String
+        For i = 1 To 150
+            For Each f In IO.Directory.GetFiles(IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "*.pdf").Where(Function(x) IO.File.GetLastWriteTime(x) >= since)
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & f & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                If p.StandardOutput.ReadToEnd().Contains(text) Then Return f
+            Next
+            Threading.Thread.Sleep(200)
+        Next
+        Return Nothing
+    End Function
+
     <Fact>
     Public Sub PrintPrintsTheTickedSlipsAndMarksThemPrinted()
         Dim started = Now.AddSeconds(-1)
@@ -157,8 +169,7 @@ Public Class OrderCheckTabTest
             Assert.Empty(messages)
             Assert.Equal(0, List(form).RowCount)
         End Using
-        Dim pdf = Process.Start(New ProcessStartInfo("pdftotext", """" & MailImportTest.PdfSince(started) & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Assert.Contains("530-0001", pdf.StandardOutput.ReadToEnd())
+        Assert.NotNull(PdfWith(started, "楽天花子"))
         Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM Buy_detail WHERE company_cd = '001' AND print_flg = '1'")))
     End Sub
 
