@@ -173,6 +173,21 @@ Public Class SyokiTest
     End Sub
 
     <Fact>
+    Public Sub SlipTickedOnTheCurrentRowIsSaved()
+        Db.Exec("INSERT INTO m_company (company_cd, company_name) VALUES ('967', N'今の行')")
+        Using f As New syoki.Frm_siyodenpyo
+            f.SetValue(Gloval("967"))
+            f.Show()
+            Dim grid = Find(Of DataGridView)(f, "dgv_list")
+            grid.CurrentCell = grid.Rows(0).Cells("use")
+            ' A click on the check box pushes the tick into the current row's pending edit.
+            DirectCast(grid.CurrentRow.DataBoundItem, DataRowView)("use") = True
+            Find(Of Button)(f, "cb_update").PerformClick()
+        End Using
+        Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM DenType WHERE company_cd = '967' AND hyoji_flg = '1'")))
+    End Sub
+
+    <Fact>
     Public Sub DefaultSlipWithItsPrinterAndPaperReachesTheCompany()
         Db.Exec("INSERT INTO m_company (company_cd, company_name) VALUES ('966', N'初期伝票')")
         Dim messages = Dialogs.CollectMessages()
