@@ -55,7 +55,7 @@ Public Class Frm_siyodenpyo
 
     Private Function ue_update() As Boolean
         dgv_list.EndEdit()
-        BindingContext(dt).EndCurrentEdit()
+        dgv_list.BindingContext(dt).EndCurrentEdit()
         For Each row As DataRow In dt.Rows
             If row.RowState <> DataRowState.Modified Then Continue For
             Dim flg As String = If(CBool(row("use")), "1", "0")
@@ -112,7 +112,7 @@ Public Class Frm_siyodenpyo
 
     Private Sub Frm_siyodenpyo_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         dgv_list.EndEdit()
-        BindingContext(dt).EndCurrentEdit()
+        dgv_list.BindingContext(dt).EndCurrentEdit()
         If dt.GetChanges Is Nothing Then Exit Sub
         If MessageBox.Show("表示されているデータには変更が加えられています。保存しますか？", "保存の確認", MessageBoxButtons.YesNo, MessageBoxIcon.None, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
             ue_update()
