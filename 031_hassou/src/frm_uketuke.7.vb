@@ -218,6 +218,7 @@ Partial Public Class frm_uketuke
         ' Row 0 must exist before the SetValue calls below.
         Uc_header1.RowCount = 1
 
+        ib_Newcust_mode = False
         Call ue_header_enableset(False)
 
         ip_buffer = "1"

@@ -58,6 +58,26 @@ Public Class OrderTest
         Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM Customer WHERE company_cd = '311'")))
     End Sub
 
+    ''' <summary>A new sender begun and left by 新規注文, then a known sender's number typed: the order is his, no second customer.</summary>
+    <Fact>
+    Public Sub KnownSenderTypedAfterALeftNewOneIsNotRegisteredAgain()
+        Dim messages = Dialogs.CollectMessages()
+        EnterOrder("312")
+        Dim sender = Db.Scalar("SELECT Customer_id FROM Buy WHERE company_cd = '312'").ToString
+        Using form = OpenNew("312")
+            Dim head = Ui.Find(Of GcMultiRow)(form, "Uc_header1")
+            Dim detail = Ui.Find(Of GcMultiRow)(form, "Uc_detail1")
+            Ui.Click(head, 0, "cb_new")
+            Ui.Press(form, "cb_new")
+            Ui.Type(head, 0, "customer_id", sender)
+            Ui.Type(detail, 0, "customer_id", sender)
+            Ui.Type(detail, 0, "syohin_id1", "A1")
+            Ui.Press(form, "cb_save")
+        End Using
+        Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM Customer WHERE company_cd = '312'")))
+        Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM Buy WHERE company_cd = '312' AND Customer_id = @p0", sender)))
+    End Sub
+
     <Fact>
     Public Sub OrderWithoutRecipientIsRefused()
         Dim messages = Dialogs.CollectMessages()
