@@ -1,6 +1,11 @@
 # Shared by start.sh and test.sh: the SQL Server stand-in and the database the programs use.
 ROOT="$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)"
 export MONO_IOMAP=all
+# As the programs' Japanese users run them: Japanese culture (dates yyyy/MM/dd, console text), and the Windows font
+# names the forms use drawn by the installed Japanese font (tools/fonts.conf, over the system's fontconfig).
+export LANG=ja_JP.UTF-8 LC_ALL=ja_JP.UTF-8 FONTCONFIG_FILE="$ROOT/tools/fonts.conf"
+# Mono's file dialogs do not open while the desktop folder is missing.
+mkdir -p "$HOME/Desktop"
 # Mono plays system sounds through ALSA, and with no sound card its player spins at full CPU: a null device takes them.
 if [ ! -e /proc/asound/cards ] && [ -z "$ALSA_CONFIG_PATH" ]; then export ALSA_CONFIG_PATH="$ROOT/tools/asound.conf"; fi
 
@@ -21,7 +26,26 @@ sqlserver_up() {
 settings_in() {
   local dir=$1 port=$2
   [ -f "$dir/takuhai.ini" ] || sed "s/^servername=.*/servername=127.0.0.1,$port/" "$ROOT/037_premium/src/takuhai.ini" >"$dir/takuhai.ini"
+  # The build copies takuhai.ini with the default port: a stand-in's address (127.0.0.1) follows PORT.
+  sed -i "s/^servername=127\.0\.0\.1,[0-9]*/servername=127.0.0.1,$port/" "$dir/takuhai.ini"
   [ -f "$dir/portal.ini" ] || sed "s|^takuhai=.*|takuhai=$dir/takuhai.ini|" "$ROOT/037_premium/src/portal.ini" >"$dir/portal.ini"
+  # The connection strings compiled into the programs and the libraries they host (My.Settings) go to takuhai.ini's
+  # database, in each <program>.exe.config: Mono reads them from applicationSettings, .NET from connectionStrings.
+  local ini="$dir/takuhai.ini" sections="" values="" strings="" setting
+  local cs="Data Source=$(sed -n 's/^servername=//p' "$ini" | tr -d '\r');Initial Catalog=$(sed -n 's/^database=//p' "$ini" | tr -d '\r');User ID=$(sed -n 's/^userid=//p' "$ini" | tr -d '\r');Password=$(sed -n 's/^dbpass=//p' "$ini" | tr -d '\r')"
+  for setting in premium.TAKUHAIConnectionString hassou.TAKUHAIPConnectionString kihon.TAKUHAIConnectionString \
+      seikyu.TAKUHAIConnectionString season.TAKUHAIConnectionString syukei.TAKUHAIConnectionString \
+      yoyaku.TAKUHAI2008ConnectionString mitumori.TAKUHAI2008ConnectionString mailimport.ConnectionString \
+      DentypeChange.ConnectionString KanrisyaCopy.ConnectionString nayose.ConnectionString YoteiKanryo.ConnectionString; do
+    sections="$sections<section name=\"${setting%%.*}.My.MySettings\" type=\"System.Configuration.ClientSettingsSection, System, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089\" />"
+    values="$values<${setting%%.*}.My.MySettings><setting name=\"${setting#*.}\" serializeAs=\"String\"><value>$cs</value></setting></${setting%%.*}.My.MySettings>"
+    strings="$strings<add name=\"${setting%%.*}.My.MySettings.${setting#*.}\" connectionString=\"$cs\" providerName=\"System.Data.SqlClient\" />"
+  done
+  local block="<configSections><sectionGroup name=\"applicationSettings\" type=\"System.Configuration.ApplicationSettingsGroup, System, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089\">$sections</sectionGroup></configSections><connectionStrings>$strings</connectionStrings><applicationSettings>$values</applicationSettings><!-- settings_in -->"
+  for exe in "$dir"/*.exe; do
+    [ -f "$exe.config" ] || printf '<?xml version="1.0" encoding="utf-8"?>\n<configuration>\n</configuration>\n' >"$exe.config"
+    sed -i -e '/<!-- settings_in -->/d' -e "/<configuration>/a\\  ${block//&/\\&}" "$exe.config"
+  done
 }
 
 # database_up DIR PORT DATA: creates TAKUHAI2008 on first use as an install does: base schema, then RegistX's updates.
