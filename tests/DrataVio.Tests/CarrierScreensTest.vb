@@ -210,7 +210,7 @@ Public Class CarrierScreensTest
 
         Assert.True(messages.Count = 0, String.Join(" / ", messages))
         ' The zip box by box, the address and the name (the tracking number is only in the barcode).
-        Assert.NotNull(Printed.PdfWith(started, "5300001Osaka Kita 2-2PACKET TARO"))
+        Assert.NotNull(Printed.PdfWith(started, "5 3 0 0 0 0 1" & vbLf & "Osaka Kita 2-2" & vbLf & "PACKET TARO"))
         Assert.Equal("456789012345", Db.Scalar("SELECT Den_toiawase FROM Print_status WHERE company_cd = '001' AND Denno = 9164"))
     End Sub
 

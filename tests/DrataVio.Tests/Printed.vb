@@ -44,18 +44,13 @@ Public Module Printed
         Return n
     End Function
 
-    ''' <summary>The literal strings shown on every page, joined.</summary>
+    ''' <summary>The text of every page, as pdftotext reads it (the Japanese fonts' glyph codes are not the characters).</summary>
     Public Function Text(pdf As String) As String
-        Dim reader As New iTextSharp.text.pdf.PdfReader(pdf)
-        Dim all As New System.Text.StringBuilder
-        For p = 1 To reader.NumberOfPages
-            Dim content = System.Text.Encoding.ASCII.GetString(reader.GetPageContent(p))
-            For Each m As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(content, "\(([^)]*)\)")
-                all.Append(m.Groups(1).Value)
-            Next
-        Next
-        reader.Close()
-        Return all.ToString()
+        Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-raw """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim all = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        If p.ExitCode <> 0 Then Throw New IO.IOException(pdf)
+        Return all
     End Function
 
 End Module
