@@ -17,11 +17,12 @@ if grep -q "sqlserver.csproj" premium.sln; then
   sqlserver_up "$PORT" "$RUN/data" && database_up "$RUN" "$PORT" "$RUN/data" || { echo "0 passed, 1 failed"; exit 1; }
 fi
 
-# The tests' Mono registry is their own: what they write there (the postal-code dictionary's folder) is gone with the run.
-export MONO_REGISTRY_PATH="$RUN/registry"
 # Mono's file dialog remembers the last folder in ~/.mono/mwf_config; an earlier run's folder is gone.
 rm -f ~/.mono/mwf_config
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
+# The tests' home is their own, so what they leave in Mono's registry (the postal-code dictionary's folder) goes with
+# the run; their prints are looked for in its PDF folder, the user's, where cups-pdf writes.
+mkdir -p "$RUN/home/Desktop" && ln -s "$HOME/PDF" "$RUN/home/PDF" && export HOME="$RUN/home"
 cd "$RUN"
 # One process per test assembly: Mono's WinForms does not survive a second AppDomain in one process.
 status=0 crashed=0

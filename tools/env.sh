@@ -2,7 +2,7 @@
 ROOT="$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)"
 export MONO_IOMAP=all
 # As the programs' Japanese users run them: Japanese culture (dates yyyy/MM/dd, console text), and the Windows font
-# names the forms use drawn by the installed Japanese font (tools/fonts.conf, over the system's fontconfig).
+# names the forms use drawn with Japanese glyphs of their line height (tools/fonts.conf, over the system's fontconfig).
 export LANG=ja_JP.UTF-8 LC_ALL=ja_JP.UTF-8 FONTCONFIG_FILE="$ROOT/tools/fonts.conf"
 # Mono's file dialogs do not open while the desktop folder is missing.
 mkdir -p "$HOME/Desktop"
