@@ -133,6 +133,18 @@ Public Class CmnTest
         End Using
     End Sub
 
+    ' Other programs print into the same folder meanwhile: the job is the one showing the test's text.
+    Private Shared Function Shows(pdf As String, expected As String) As Boolean
+        Try
+            Dim reader As New iTextSharp.text.pdf.PdfReader(pdf)
+            Dim content = System.Text.Encoding.ASCII.GetString(reader.GetPageContent(1))
+            reader.Close()
+            Return String.Concat(System.Text.RegularExpressions.Regex.Matches(content, "\(([^)]*)\)").Cast(Of System.Text.RegularExpressions.Match).Select(Function(m) m.Groups(1).Value)).Contains(expected)
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
     <Fact>
     Public Sub ListdrawPagePrintsToThePdfPrinter()
         Dim doc As New PrintDocument With {.PrintController = New StandardPrintController}
@@ -144,7 +156,7 @@ Public Class CmnTest
         Dim dirs = {IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "/var/spool/cups-pdf/ANONYMOUS"}
         Dim found As String = Nothing
         For i = 1 To 300
-            found = dirs.Where(AddressOf IO.Directory.Exists).SelectMany(Function(d) IO.Directory.GetFiles(d, "*.pdf")).FirstOrDefault(Function(f) IO.File.GetLastWriteTime(f) >= started)
+            found = dirs.Where(AddressOf IO.Directory.Exists).SelectMany(Function(d) IO.Directory.GetFiles(d, "*.pdf")).FirstOrDefault(Function(f) IO.File.GetLastWriteTime(f) >= started AndAlso Shows(f, "TEST"))
             If found IsNot Nothing Then Exit For
             Threading.Thread.Sleep(100)
         Next
