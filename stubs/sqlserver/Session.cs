@@ -51,6 +51,8 @@ partial class Session
         var old = Db;
         var c = new SqliteConnection($"Data Source={Program.DbFile(name)};Pooling=False;Default Timeout=60");
         c.Open();
+        // A name that is no column stays an error, as in SQL Server: SQLite would otherwise take a "quoted" unknown name for text.
+        SQLitePCL.raw.sqlite3_db_config(c.Handle, 1013 /* SQLITE_DBCONFIG_DQS_DML */, 0, out int _);
         Raw(c, "PRAGMA busy_timeout=60000");
         Raw(c, "PRAGMA legacy_alter_table=ON");
         Raw(c, "PRAGMA recursive_triggers=OFF");

@@ -52,6 +52,7 @@ Public Class DataAccessTest
     Public Sub FailingStatementsAnswerFalseOrThrowSqlException()
         Assert.False(MySqlInsert("INSERT INTO no_such_table (a) VALUES (1)", False))
         Assert.False(ParmExecute("UPDATE m_ctrl SET no_such_column = ?", {"@a"}, {"1"}, False))
+        Assert.False(MySqlInsert("UPDATE m_ctrl SET ctrl_explanation = no_such_column", False))
         Dim ds As DataSet = Nothing
         Assert.False(MySqlSelect("SELECT FROM WHERE", ds, False))
         Assert.Equal(0, ds.Tables.Count)
