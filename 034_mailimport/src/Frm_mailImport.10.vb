@@ -217,7 +217,7 @@ Partial Public Class Frm_mailImport
             MessageBox.Show("印刷の対象となるデータはありません。")
             Exit Sub
         End If
-        If Hassou("PrintSlips", buys.ToArray, buydetails.ToArray, joken) = False Then Exit Sub
+        If Hassou("PrintSlips", buys.ToArray, buydetails.ToArray, joken, ClsGloval) = False Then Exit Sub
         For i As Integer = 0 To buydetails.Count - 1
             ue_print_export(buys(i), buydetails(i), joken)
         Next
