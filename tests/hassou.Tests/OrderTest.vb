@@ -44,6 +44,23 @@ Public Class OrderTest
         End Using
     End Sub
 
+    ''' <summary>An address typed into the sender's cell and left by moving on to the recipient (no Enter) is kept.</summary>
+    <Fact>
+    Public Sub CellLeftWhileEditingKeepsItsText()
+        Dialogs.CollectMessages()
+        Using form = OpenNew("3H2")
+            Dim head = Ui.Find(Of GcMultiRow)(form, "Uc_header1")
+            Dim detail = Ui.Find(Of GcMultiRow)(form, "Uc_detail1")
+            Ui.Click(head, 0, "cb_new")
+            head.CurrentCellPosition = New CellPosition(0, "customer_add1")
+            Assert.True(head.BeginEdit(True))
+            DirectCast(GetType(GcMultiRow).GetField("editor", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(head), Control).Text = "東京都港区1-2-3"
+            detail.Focus()
+            Application.DoEvents()
+            Assert.Equal("東京都港区1-2-3", head.GetValue(0, "customer_add1"))
+        End Using
+    End Sub
+
     ''' <summary>The sender's city menu (the postal-code dictionary's cities of the prefecture the phone number gave) puts the chosen city's name into the address.</summary>
     <Fact>
     Public Sub CityMenuPutsTheCitysName()

@@ -553,6 +553,9 @@ namespace GrapeCity.Win.MultiRow
             Invalidate();
         }
 
+        // Focus leaving the grid (Tab, a click on a control beside it) commits the cell being edited.
+        protected override void OnLeave(EventArgs e) { EndEdit(); base.OnLeave(e); }
+
         protected override void OnMouseWheel(MouseEventArgs e)
         {
             base.OnMouseWheel(e);
