@@ -78,9 +78,9 @@ Public Class MailImportTest
         Assert.Equal("1", mail(0)("impflg").ToString)
         Assert.Equal("注文メール", mail(0)("mailfilter"))
         Dim denno = mail(0)("denno"), dt = mail(0)("den_toroku_dt")
-        Dim cust = Db.Scalar("SELECT Customer_id FROM buy WHERE denno = @p0 AND den_toroku_dt = @p1", denno, dt)
+        Dim cust = Db.Scalar("SELECT Customer_id FROM buy WHERE denno = @p0 AND den_toroku_dt = @p1 AND company_cd = '001'", denno, dt)
         Assert.Equal("山田 太郎", Db.Scalar("SELECT Customer_name FROM Customer WHERE Customer_id = @p0", cust))
-        Dim line = Db.Rows("SELECT syohin_name1, Syohin_amount1, syohin_name2, Syohin_amount2 FROM buy_detail WHERE denno = @p0 AND den_toroku_dt = @p1", denno, dt).Rows
+        Dim line = Db.Rows("SELECT syohin_name1, Syohin_amount1, syohin_name2, Syohin_amount2 FROM buy_detail WHERE denno = @p0 AND den_toroku_dt = @p1 AND company_cd = '001'", denno, dt).Rows
         Assert.Equal(1, line.Count)
         Assert.Equal("りんご", line(0)("syohin_name1"))
         Assert.Equal(1500D, CDec(line(0)("Syohin_amount1")))
@@ -90,7 +90,7 @@ Public Class MailImportTest
             Find(Of Button)(form, "cb_exe").PerformClick()
         End Using
         Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM MailData")))
-        Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM buy WHERE denno = @p0 AND den_toroku_dt = @p1", denno, dt)))
+        Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM buy WHERE denno = @p0 AND den_toroku_dt = @p1 AND company_cd = '001'", denno, dt)))
     End Sub
 
     <Fact>
