@@ -3,6 +3,10 @@
 INSERT INTO m_company (company_cd, company_name, hasusyori_kbn, tax_rates, toroku_dt, koshin_dt)
 VALUES (N'001', N'', N'0', 0, GETDATE(), GETDATE())
 GO
+-- Payment method 001 (初期): 宅配管理者登録 selects it by its code, and 支払条件登録 saves only with one term marked 初期.
+INSERT INTO Nyukin (nyukin_cd, company_cd, nyukin_name, nyukin_syoki, nyukin_jotai, toroku_dt, koshin_dt)
+VALUES (N'001', N'001', N'現金', N'1', N'0', GETDATE(), GETDATE())
+GO
 -- The 47 prefectures by JIS code, with their region (県別送料, 県別発送件数, the web shop's fee table).
 INSERT INTO KEN_DATA (KEN_NAME, BUNRUI_NAME, ID, SORTNO_TAKUHAI, SORTNO) VALUES
 (N'北海道', N'北海道', 1, 1, 1),
