@@ -805,7 +805,7 @@ Public Class Frm_web_detail
             ' The bridge runs only after the commit. Its arguments are mode 2, the company, the
             ' order number and the quoted order date. The quotes are needed because the date
             ' contains a space and would otherwise split into two arguments.
-            p = System.Diagnostics.Process.Start(filepath & "\brige.exe",
+            p = System.Diagnostics.Process.Start(filepath & "/brige.exe",
                                                   "2" & " " & gs_company & " " & il_denno.ToString & " " & Chr(34) &
                                                   idt_regdt.ToString("yyyy/MM/dd HH:mm:ss") & Chr(34))
             ' Waiting blocks the form until the bridge exits, so GetCustId reads the ids after it

@@ -84,7 +84,7 @@ Public Class uc_takuhai
         ' If brige.exe is not in that folder the click does nothing and shows no message.
         If My.Computer.FileSystem.FileExists(fullPath & "\brige.exe") = True Then
             'プログラムの起動
-            System.Diagnostics.Process.Start(fullPath & "\brige.exe", "3 " & gs_company)
+            System.Diagnostics.Process.Start(fullPath & "/brige.exe", "3 " & gs_company)
         End If
     End Sub
 
@@ -100,7 +100,7 @@ Public Class uc_takuhai
 
         If My.Computer.FileSystem.FileExists(fullPath & "\brige.exe") = True Then
             'プログラムの起動
-            System.Diagnostics.Process.Start(fullPath & "\brige.exe", "4 " & gs_company)
+            System.Diagnostics.Process.Start(fullPath & "/brige.exe", "4 " & gs_company)
         End If
     End Sub
 
@@ -110,7 +110,7 @@ Public Class uc_takuhai
 
         If My.Computer.FileSystem.FileExists(fullPath & "\brige.exe") = True Then
             'プログラムの起動
-            System.Diagnostics.Process.Start(fullPath & "\brige.exe", "5 " & gs_company)
+            System.Diagnostics.Process.Start(fullPath & "/brige.exe", "5 " & gs_company)
         End If
     End Sub
 
@@ -120,7 +120,7 @@ Public Class uc_takuhai
 
         If My.Computer.FileSystem.FileExists(fullPath & "\brige.exe") = True Then
             'プログラムの起動
-            System.Diagnostics.Process.Start(fullPath & "\brige.exe", "6 " & gs_company)
+            System.Diagnostics.Process.Start(fullPath & "/brige.exe", "6 " & gs_company)
         End If
     End Sub
 
@@ -130,7 +130,7 @@ Public Class uc_takuhai
 
         If My.Computer.FileSystem.FileExists(fullPath & "\brige.exe") = True Then
             'プログラムの起動
-            System.Diagnostics.Process.Start(fullPath & "\brige.exe", "7 " & gs_company)
+            System.Diagnostics.Process.Start(fullPath & "/brige.exe", "7 " & gs_company)
         End If
     End Sub
 
@@ -140,7 +140,7 @@ Public Class uc_takuhai
 
         If My.Computer.FileSystem.FileExists(fullPath & "\brige.exe") = True Then
             'プログラムの起動
-            System.Diagnostics.Process.Start(fullPath & "\brige.exe", "8 " & gs_company)
+            System.Diagnostics.Process.Start(fullPath & "/brige.exe", "8 " & gs_company)
         End If
     End Sub
 
@@ -150,7 +150,7 @@ Public Class uc_takuhai
 
         If My.Computer.FileSystem.FileExists(fullPath & "\brige.exe") = True Then
             'プログラムの起動
-            System.Diagnostics.Process.Start(fullPath & "\brige.exe", "9 " & gs_company)
+            System.Diagnostics.Process.Start(fullPath & "/brige.exe", "9 " & gs_company)
         End If
     End Sub
 
@@ -160,7 +160,7 @@ Public Class uc_takuhai
 
         If My.Computer.FileSystem.FileExists(fullPath & "\brige.exe") = True Then
             'プログラムの起動
-            System.Diagnostics.Process.Start(fullPath & "\brige.exe", "10 " & gs_company)
+            System.Diagnostics.Process.Start(fullPath & "/brige.exe", "10 " & gs_company)
         End If
     End Sub
 
@@ -170,7 +170,7 @@ Public Class uc_takuhai
 
         If My.Computer.FileSystem.FileExists(fullPath & "\brige.exe") = True Then
             'プログラムの起動
-            System.Diagnostics.Process.Start(fullPath & "\brige.exe", "11 " & gs_company)
+            System.Diagnostics.Process.Start(fullPath & "/brige.exe", "11 " & gs_company)
         End If
     End Sub
 
@@ -180,7 +180,7 @@ Public Class uc_takuhai
 
         If My.Computer.FileSystem.FileExists(fullPath & "\brige.exe") = True Then
             'プログラムの起動
-            System.Diagnostics.Process.Start(fullPath & "\brige.exe", "12 " & gs_company)
+            System.Diagnostics.Process.Start(fullPath & "/brige.exe", "12 " & gs_company)
         End If
     End Sub
 
@@ -210,7 +210,7 @@ Public Class uc_takuhai
 
         If My.Computer.FileSystem.FileExists(fullPath & "\brige.exe") = True Then
             'プログラムの起動
-            System.Diagnostics.Process.Start(fullPath & "\brige.exe", "14 " & gs_company)
+            System.Diagnostics.Process.Start(fullPath & "/brige.exe", "14 " & gs_company)
         End If
     End Sub
 
@@ -220,7 +220,7 @@ Public Class uc_takuhai
 
         If My.Computer.FileSystem.FileExists(fullPath & "\brige.exe") = True Then
             'プログラムの起動
-            System.Diagnostics.Process.Start(fullPath & "\brige.exe", "13 " & gs_company)
+            System.Diagnostics.Process.Start(fullPath & "/brige.exe", "13 " & gs_company)
         End If
     End Sub
 End Class

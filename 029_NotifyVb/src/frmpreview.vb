@@ -314,7 +314,7 @@ Public Class frmpreview
 
         ' The sender is started only after the log row is inserted. If the insert fails, the saved
         ' file stays and nothing is started.
-        System.Diagnostics.Process.Start(My.Application.Info.DirectoryPath & "\NotifyVb.exe")
+        System.Diagnostics.Process.Start(My.Application.Info.DirectoryPath & "/NotifyVb.exe")
         Return True
 
     End Function

@@ -347,7 +347,7 @@ Public Class FrmFaxPreview
 
         '送信中画面を開く
         '2014/04/07対応
-        System.Diagnostics.Process.Start(My.Application.Info.DirectoryPath & "\NotifyVb.exe")
+        System.Diagnostics.Process.Start(My.Application.Info.DirectoryPath & "/NotifyVb.exe")
 
     End Sub
 
