@@ -213,11 +213,8 @@ Public Class YoyakuContactTest
                                        Dim preview = Application.OpenForms.OfType(Of yoyaku.FrmFaxPreview)().FirstOrDefault()
                                        If preview Is Nothing OrElse Not preview.Visible Then Return
                                        t.Stop()
-                                       Try
-                                           Press(preview, "Button3")
-                                       Catch ex As Exception
-                                           ' NotifyVb.exe, started last, is not beside the test runner.
-                                       End Try
+                                       ' 送信 starts NotifyVb.exe last; its status screen stays until the test display closes.
+                                       Press(preview, "Button3")
                                        preview.Close()
                                    End Sub
                 t.Start()
