@@ -217,13 +217,13 @@ Partial Public Class FrmLookupUketukeEntry
     End Sub
 
     ''' <summary>
-    ''' Maps a condition code to its inputs. "1" uses the text box. "2", "5" to "9" use the date
-    ''' range. "3" uses the slip type list and "4" the remark list. Any other code, including "",
-    ''' hides every input.
+    ''' Maps a condition code to its inputs. "1", "2", "5", "6" and "8" use the text box. "7" and
+    ''' "9" use the date range. "3" uses the slip type list and "4" the remark list. Any other
+    ''' code, including "", hides every input.
     ''' </summary>
     Private Sub ChangeCondition(kbn As String)
         Select Case kbn
-            Case "1"
+            Case "1", "2", "5", "6", "8"
                 Dim bvis() As Boolean = {True, False, False, False, False}
                 ChangeVisible(bvis)
 
@@ -240,7 +240,7 @@ Partial Public Class FrmLookupUketukeEntry
                 txt_sitei.Focus()
 
 
-            Case "2", "5", "6", "7", "8", "9"
+            Case "7", "9"
 
                 Dim bvis() As Boolean = {False, True, True, False, False}
                 ChangeVisible(bvis)
