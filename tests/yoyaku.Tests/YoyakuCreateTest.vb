@@ -3,16 +3,16 @@ Imports Xunit
 ''' <summary>大量データ作成支援's 作成条件 (FrmCreateCondition) as Frm_create_tyumon hands it the ticked customers, and 祝日期間設定 (FrmUerOption).</summary>
 Public Class YoyakuCreateTest
 
-    Private Shared Function Find(Of T As Control)(form As Control, name As String) As T
+    Friend Shared Function Find(Of T As Control)(form As Control, name As String) As T
         Return DirectCast(form.Controls.Find(name, True)(0), T)
     End Function
 
-    Private Shared Sub Press(form As Control, name As String)
+    Friend Shared Sub Press(form As Control, name As String)
         DirectCast(form.Controls.Find(name, True)(0), IButtonControl).PerformClick()
     End Sub
 
     ''' <summary>A company with one slip type, product P1 (1,000) and customers 1 and 2 in 東京都.</summary>
-    Private Shared Sub Company(company As String)
+    Friend Shared Sub Company(company As String)
         For Each table In {"m_company", "Customer", "User_DenType", "m_syohin", "Buy", "Buy_detail", "m_user_option"}
             Db.Exec("DELETE FROM " & table & " WHERE company_cd = @p0", company)
         Next

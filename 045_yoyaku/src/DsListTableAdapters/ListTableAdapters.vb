@@ -10,12 +10,11 @@ Namespace DsListTableAdapters
         Public Property CommandTimeout As Integer = 30
 
         Public Function Fill(ByVal dataTable As DsList.meibo_listDataTable, ByVal meibo_id As Object, ByVal com As String) As Integer
-            Dim sql As String = "SELECT m.meibo_name, m.meibo_id, c.Customer_id, c.Customer_name, c.Customer_kana, c.Customer_zip, c.Customer_add1, " &
+            Dim sql As String = "SELECT m.meibo_name, m.meibo_id, m.company_cd, c.Customer_id, c.Customer_name, c.Customer_kana, c.Customer_zip, c.Customer_add1, c.Customer_add2, " &
                 "c.Customer_add3, c.Customer_tel, c.Customer_fax, c.Customer_keitai, c.Customer_email, c.Customer_name2, c.send_flg, c.receive_flg, " &
-                "c.seikyu_flg, c.keisyo, c.cust_bunrui, c.cust_memo, c.cust_memo2, c.priority_cd, p.priority_comment, c.Customer_tel2 " &
+                "c.seikyu_flg, c.keisyo, c.cust_bunrui, c.cust_memo, c.cust_memo2, c.priority_cd, c.priority_comment, c.Customer_tel2, k.create_flg, k.nyukai_dt, k.taikai_dt, k.sort_no " &
                 "FROM m_hanpu_meibo m INNER JOIN m_hanpukai k ON m.company_cd = k.company_cd AND m.meibo_id = k.meibo_id " &
                 "INNER JOIN Customer c ON k.company_cd = c.company_cd AND k.Customer_id = c.Customer_id " &
-                "LEFT JOIN m_priority p ON c.company_cd = p.company_cd AND c.priority_cd = p.priority_cd " &
                 "WHERE m.company_cd = @com AND m.meibo_id = @meibo_id ORDER BY c.Customer_kana, c.Customer_id"
             Using da As New SqlClient.SqlDataAdapter(sql, Connection)
                 da.SelectCommand.CommandTimeout = CommandTimeout
