@@ -1,5 +1,5 @@
 # Shared by start.sh and test.sh: the SQL Server stand-in and the database the programs use.
-ROOT="$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)"
+export ROOT="$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)"
 export MONO_IOMAP=all
 # As the programs' Japanese users run them: Japanese culture (dates yyyy/MM/dd, console text), and the Windows font
 # names the forms use drawn with Japanese glyphs of their line height (tools/fonts.conf, over the system's fontconfig).
@@ -27,12 +27,12 @@ settings_in() {
   local dir=$1 port=$2
   [ -f "$dir/takuhai.ini" ] || sed "s/^servername=.*/servername=127.0.0.1,$port/" "$ROOT/037_premium/src/takuhai.ini" >"$dir/takuhai.ini"
   # The build copies takuhai.ini with the default port: a stand-in's address (127.0.0.1) follows PORT.
-  sed -i "s/^servername=127\.0\.0\.1,[0-9]*/servername=127.0.0.1,$port/" "$dir/takuhai.ini"
+  sed -i "s/^\(servername=127\.0\.0\.1,\)[0-9]*/\1$port/I" "$dir/takuhai.ini"
   [ -f "$dir/portal.ini" ] || sed "s|^takuhai=.*|takuhai=$dir/takuhai.ini|" "$ROOT/037_premium/src/portal.ini" >"$dir/portal.ini"
   # The connection strings compiled into the programs and the libraries they host (My.Settings) go to takuhai.ini's
   # database, in each <program>.exe.config: Mono reads them from applicationSettings, .NET from connectionStrings.
   local ini="$dir/takuhai.ini" sections="" values="" strings="" setting
-  local cs="Data Source=$(sed -n 's/^servername=//p' "$ini" | tr -d '\r');Initial Catalog=$(sed -n 's/^database=//p' "$ini" | tr -d '\r');User ID=$(sed -n 's/^userid=//p' "$ini" | tr -d '\r');Password=$(sed -n 's/^dbpass=//p' "$ini" | tr -d '\r')"
+  local cs="Data Source=$(sed -n 's/^servername=//Ip' "$ini" | tr -d '\r');Initial Catalog=$(sed -n 's/^database=//Ip' "$ini" | tr -d '\r');User ID=$(sed -n 's/^userid=//Ip' "$ini" | tr -d '\r');Password=$(sed -n 's/^dbpass=//Ip' "$ini" | tr -d '\r')"
   for setting in premium.TAKUHAIConnectionString hassou.TAKUHAIPConnectionString kihon.TAKUHAIConnectionString \
       seikyu.TAKUHAIConnectionString season.TAKUHAIConnectionString syukei.TAKUHAIConnectionString \
       yoyaku.TAKUHAI2008ConnectionString mitumori.TAKUHAI2008ConnectionString mailimport.ConnectionString \
