@@ -1,6 +1,7 @@
 #!/bin/bash
 # Starts one program of the suite: ./start.sh NAME [args]   (NAME: premium2010, RegistX, KanrisyaCopy, ...)
 # It starts the SQL Server stand-in (port 14330, data in data/) and creates TAKUHAI2008 on first use.
+# YAMATO_URL=http://127.0.0.1:P/consistent2/cts points Yamato's ship-date service at stubs/yamato (tools/env.sh).
 set -e
 source "$(dirname "$0")/tools/env.sh"
 NAME=${1:?usage: ./start.sh NAME [args]}; shift

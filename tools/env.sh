@@ -41,6 +41,9 @@ settings_in() {
     values="$values<${setting%%.*}.My.MySettings><setting name=\"${setting#*.}\" serializeAs=\"String\"><value>$cs</value></setting></${setting%%.*}.My.MySettings>"
     strings="$strings<add name=\"${setting%%.*}.My.MySettings.${setting#*.}\" connectionString=\"$cs\" providerName=\"System.Data.SqlClient\" />"
   done
+  # YAMATO_URL (the Yamato stand-in, stubs/yamato) goes to DrataVio's service address, which premium2010 hosts.
+  [ -z "$YAMATO_URL" ] || sections="$sections<section name=\"DrataVio.My.MySettings\" type=\"System.Configuration.ClientSettingsSection, System, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089\" />" \
+    values="$values<DrataVio.My.MySettings><setting name=\"DrataVio_jp_co_sollatecyamato_inter_consistent2_ClientReceptionService\" serializeAs=\"String\"><value>$YAMATO_URL</value></setting></DrataVio.My.MySettings>"
   local block="<configSections><sectionGroup name=\"applicationSettings\" type=\"System.Configuration.ApplicationSettingsGroup, System, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089\">$sections</sectionGroup></configSections><connectionStrings>$strings</connectionStrings><applicationSettings>$values</applicationSettings><!-- settings_in -->"
   for exe in "$dir"/*.exe; do
     [ -f "$exe.config" ] || printf '<?xml version="1.0" encoding="utf-8"?>\n<configuration>\n</configuration>\n' >"$exe.config"
