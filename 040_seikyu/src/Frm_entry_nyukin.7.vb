@@ -148,7 +148,7 @@ Partial Public Class Frm_entry_nyukin
             fps_list.Cells(X, EnumList.IntElementNo.customer_name).Value = "合計"
             fps_list.Cells(X, EnumList.IntElementNo.seikyu_amount).Value = seikyuTotal
             fps_list.Cells(X, EnumList.IntElementNo.nyukin_amount).Value = nyukinTotal
-            fps_list.Rows(X).Locked = True
+            fps_list.Cells(X, EnumList.IntElementNo.customer_name).Locked = True
             fps_list.Rows(X).BackColor = System.Drawing.Color.SkyBlue
             fps_list.FrozenTrailingRowCount = 1
         End If
