@@ -4,7 +4,7 @@ Imports Xunit
 ''' <summary>送り状印刷 v3 and シール印刷: the sender list 037's menu opens, the sender's recipients ticked and their slips printed.</summary>
 Public Class V3PrintTest
 
-    Private Shared Sub SenderWithRecipient(company As String)
+    Friend Shared Sub SenderWithRecipient(company As String)
         For Each table In {"Buy", "Buy_detail", "Customer", "Combination", "m_syohin", "User_DenType", "m_company"}
             Db.Exec("DELETE FROM " & table & " WHERE company_cd = @p0", company)
         Next

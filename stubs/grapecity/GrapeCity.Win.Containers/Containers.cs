@@ -272,6 +272,12 @@ namespace GrapeCity.Win.Containers
                     dropDownControl.Visible = true;
                     var size = DropDownSettings.AutoSize ? dropDownControl.Size : DropDownSettings.Size;
                     dropDownControl.Dock = DockStyle.Fill;
+                    // Laid out at its drop-down size before its handles are made. Mono's ListBox takes, as its handle is
+                    // made, the height last set on it rather than the one docking gave it (0 for 届け先一覧's product list),
+                    // and at height 0 scrolls past its selected item, so its paint runs out of range.
+                    dropDownControl.Size = size;
+                    dropDownControl.PerformLayout();
+                    foreach (var list in dropDownControl.Controls.OfType<ListBox>()) list.Height = list.Height;
                     dropDown.Items.Clear();
                     dropDown.Items.Add(new ToolStripControlHost(dropDownControl) { AutoSize = false, Size = size, Margin = Padding.Empty, Padding = Padding.Empty });
                     dropDown.Size = size;
