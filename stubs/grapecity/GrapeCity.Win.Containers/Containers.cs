@@ -279,7 +279,11 @@ namespace GrapeCity.Win.Containers
                     dropDownControl.PerformLayout();
                     foreach (var list in dropDownControl.Controls.OfType<ListBox>()) list.Height = list.Height;
                     dropDown.Items.Clear();
-                    dropDown.Items.Add(new ToolStripControlHost(dropDownControl) { AutoSize = false, Size = size, Margin = Padding.Empty, Padding = Padding.Empty });
+                    var host = new ToolStripControlHost(dropDownControl) { AutoSize = false, Size = size, Margin = Padding.Empty, Padding = Padding.Empty };
+                    // Mono's host, when finalized, disposes the control it held, on the finalizer thread; that control is
+                    // the form's and lives on in the next host.
+                    GC.SuppressFinalize(host);
+                    dropDown.Items.Add(host);
                     dropDown.Size = size;
                     dropDown.Show(this, new Point(0, Height));
                 }
