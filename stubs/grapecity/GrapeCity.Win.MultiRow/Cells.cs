@@ -58,7 +58,7 @@ namespace GrapeCity.Win.MultiRow
 
         internal void SetQuiet(object v) { value = v; }
 
-        public object EditedFormattedValue => Editing ? Edited : FormattedValue;
+        public virtual object EditedFormattedValue => Editing ? Edited : FormattedValue;
         public virtual object FormattedValue => Format(Value);
 
         public virtual bool IsEditable => !ReadOnly;
@@ -248,6 +248,8 @@ namespace GrapeCity.Win.MultiRow
                 return base.FormattedValue;
             }
         }
+        // With ValueAsIndex the edited value is the item's index, as the value is; the cell paints the item's text.
+        public override object EditedFormattedValue => ValueAsIndex ? (Editing ? Items.IndexOf(Edited) : Value) : base.EditedFormattedValue;
         protected internal override Control CreateEditingControl()
         {
             var c = (ComboBox)base.CreateEditingControl();
