@@ -173,10 +173,12 @@ Partial Public Class Frm_entry_nyukin
                     End If
                 End If
 
-                fps_list.Cells(i, EnumList.IntElementNo.Flg).Value = 0
                 i += 1
             End While
             myTrans.Commit()
+            For i = 0 To fps_list.RowCount - 1
+                fps_list.Cells(i, EnumList.IntElementNo.Flg).Value = 0
+            Next
         Catch se As Exception
             myTrans.Rollback()
             MessageBox.Show(se.Message)
