@@ -30,13 +30,15 @@ static class Fn
         }
         return Convert.ToDateTime(v, Inv);
     }
-    public static string DtStr(object v) => ToDate(v) is DateTime d ? d.ToString(DtFmt, Inv) : null;
+    public static string DtStr(object v) => ToDate(v) is DateTime d ? Dt300(d).ToString(DtFmt, Inv) : null;
+    // SQL Server's datetime keeps 1/300 seconds (.000, .003, .007): a stored value is rounded so, as the TDS answer sends it.
+    static DateTime Dt300(DateTime d) => d.Date.AddMilliseconds(Math.Round(Math.Round(d.TimeOfDay.TotalMilliseconds * 0.3) / 0.3));
 
     // Value as bound into SQLite.
     public static object ToDb(object v) => v switch
     {
         null => DBNull.Value,
-        DateTime d => d.ToString(DtFmt, Inv),
+        DateTime d => DtStr(d),
         bool b => b ? 1L : 0L,
         decimal m => m == Math.Truncate(m) && Math.Abs(m) < long.MaxValue ? (object)(long)m : (double)m,
         int or short or byte or sbyte or ushort or uint => Convert.ToInt64(v),
@@ -196,8 +198,8 @@ static class Fn
         // A string compared with a number, as a number; one that is no number matches nothing (SQL Server's index seek
         // seldom meets the rows that would fail its conversion).
         F("t_num", a => a[0] is string s ? (decimal.TryParse(s.Trim() == "" ? "0" : s.Trim(), NumberStyles.Float, Inv, out var d) ? Norm(d) : null) : a[0]);
-        F("t_getdate", a => DateTime.Now.ToString(DtFmt, Inv));
-        F("t_getutcdate", a => DateTime.UtcNow.ToString(DtFmt, Inv));
+        F("t_getdate", a => DtStr(DateTime.Now));
+        F("t_getutcdate", a => DtStr(DateTime.UtcNow));
         F("t_dateadd", a => Nul(a[1], a[2]) ? null : DtStr(Add(Part(a[0]), Num(a[1]), ToDate(a[2]).Value)));
         F("t_datediff", a => Nul(a[1], a[2]) ? null : Diff(Part(a[0]), ToDate(a[1]).Value, ToDate(a[2]).Value));
         F("t_datepart", a => Nul(a[1]) ? null : DatePart(Part(a[0]), ToDate(a[1]).Value));

@@ -79,7 +79,8 @@ Public Class InvoiceTest
 
     ''' <summary>An issued invoice of a customer: its order line (sales and carriage) and the t_seikyu row, paid or not.</summary>
     Friend Shared Sub Invoice(company As String, no As Integer, cust As Integer, amount As Integer, soryo As Integer, rounding As String, paid As Boolean, Optional nyukinCd As String = "001")
-        Dim regdt = New Date(2024, 5, 20, 10, 0, no)
+        ' Given as text with milliseconds, as 注文受付登録's invoice (Cls_tyumon.CreateSeikyu) gives it.
+        Dim regdt = New Date(2024, 5, 20, 10, 0, no).AddMilliseconds(402).ToString("yyyy/MM/dd HH:mm:ss.fff")
         Db.Exec("INSERT INTO Buy (Denno, den_toroku_dt, company_cd, seikyu_cd, seikyu_print_flg, seikyu_taisyo_flg, seikyu_no, seikyu_reg_dt) VALUES (@p0, '2024-05-10', @p1, @p2, '2', '1', @p0, @p3)", no, company, cust, regdt)
         Db.Exec("INSERT INTO Buy_detail (Denno, den_toroku_dt, row_no, company_cd, Customer_id, syohin_id1, Syohin_su1, Syohin_tanka1, Syohin_amount1, Syohin_su2, Syohin_su3, Soryo, dentype) " &
                 "VALUES (@p0, '2024-05-10', 1, @p1, @p2, 'A1', 1, @p3, @p3, 0, 0, @p4, '1')", no, company, cust, amount, soryo)
