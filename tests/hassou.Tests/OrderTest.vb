@@ -4,10 +4,11 @@ Imports Xunit
 ''' <summary>注文受付登録: frm_uketuke as 037's menu opens it for a new order.</summary>
 Public Class OrderTest
 
-    Friend Shared Function OpenNew(company As String) As hassou.frm_uketuke
+    Friend Shared Function OpenNew(company As String, Optional entry As String = "") As hassou.frm_uketuke
         ProgramSettings.PointAtTestDatabase("hassou", "TAKUHAIPConnectionString")
         Dim g = Ui.Glovals(company)
         g.gs_inidenpyo = "101"
+        g.gs_tyumonsyoentryflg = entry
         Dim form As New hassou.frm_uketuke(g)
         form.SetValue(g)
         form.ue_new()

@@ -329,6 +329,23 @@ Public Class UketukeTest
         Assert.Equal(3600, CInt(row("Syohin_amount1")))
     End Sub
 
+    ''' <summary>↓↓依頼主を追加↓↓ on a new order (barcode entry, the menu's default), the sender typed by his number and the lines never clicked: the sender is the first recipient.</summary>
+    <Fact>
+    Public Sub KnownSenderIsAddedAsTheRecipient()
+        Dim messages = Dialogs.CollectMessages()
+        OrderTest.EnterOrder("347")
+        Dim sender = Db.Scalar("SELECT Customer_id FROM Buy WHERE company_cd = '347'").ToString
+        Using form = OrderTest.OpenNew("347", "bar")
+            Dim detail = Ui.Find(Of GcMultiRow)(form, "Uc_detail1")
+            Ui.Type(Ui.Find(Of GcMultiRow)(form, "Uc_header1"), 0, "customer_id", sender)
+            Ui.Press(form, "cb_iraidou")
+            Assert.Equal("依頼花子", detail.GetValue(0, "customer_name"))
+            Ui.Type(detail, 0, "syohin_id1", "A1")
+            Ui.Press(form, "cb_save")
+        End Using
+        Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM Buy_detail WHERE company_cd = '347' AND Customer_name = N'依頼花子'")))
+    End Sub
+
     ''' <summary>A new sender's phone that a customer already has: frm_CustCopy asks; 表示 loads that customer, コピー copies him as a new one.</summary>
     <Theory>
     <InlineData("cb_select", "1")>

@@ -126,7 +126,7 @@ namespace GrapeCity.Win.MultiRow
         object dataSource;
         IList boundList;
         DataTable boundTable;
-        CellPosition current = CellPosition.Empty;
+        CellPosition current = CellPosition.Empty, entered = CellPosition.Empty;
         Control editor;
         Cell editCell;
         bool suppress, typed;
@@ -407,10 +407,13 @@ namespace GrapeCity.Win.MultiRow
             return c?.CellIndex ?? -1;
         }
 
-        // Moves the current cell, ending the edit of the one left.
+        // Moves the current cell, ending the edit of the one left. The cell the grid made current itself (rows bound or
+        // its first row added) is entered before its edit begins, as the real grid enters its current cell when it
+        // changes or when the grid takes the focus.
         void MoveTo(int row, int cell)
         {
             if (row < 0 || row >= Rows.Count) return;
+            if (row == current.RowIndex && cell == current.CellIndex && (entered.RowIndex != row || entered.CellIndex != cell) && CurrentCell != null) { entered = current; CellEnter?.Invoke(this, new CellEventArgs(row, cell, CurrentCell.Name)); }
             if (row == current.RowIndex && cell == current.CellIndex) { BeginEditIfNeeded(); return; }
             var old = CurrentCell;
             if (old != null)
@@ -418,7 +421,7 @@ namespace GrapeCity.Win.MultiRow
                 if (!EndEdit()) return;
                 CellLeave?.Invoke(this, new CellEventArgs(current.RowIndex, old.CellIndex, old.Name));
             }
-            current = new CellPosition(row, cell);
+            entered = current = new CellPosition(row, cell);
             var c = CurrentCell;
             if (c != null)
             {
