@@ -35,7 +35,7 @@ Public Class SeikyuTaisyoTest
                 Ui.Press(form, "cb_save")
             End Using
         Finally
-            GetType(UketukeTest).GetField("answering", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(answers).Stop()
+            answers.answering.Stop()
         End Try
         Assert.Contains(seen, Function(m) m.StartsWith("請求書印刷を変更すると"))
         Assert.Equal("1", Db.Scalar("SELECT seikyu_taisyo_flg FROM Buy WHERE company_cd = @p0 AND Customer_name = N'請求花子'", company))

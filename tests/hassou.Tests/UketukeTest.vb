@@ -40,7 +40,7 @@ Public Class UketukeTest
         Return form
     End Function
 
-    Private answering As Timer
+    Friend answering As Timer
 
     ''' <summary>Message boxes from now on: texts kept, those holding the question answered Yes, the others closed.</summary>
     Friend Function AnswerYes(question As String) As List(Of String)

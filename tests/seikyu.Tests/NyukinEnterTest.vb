@@ -1,7 +1,19 @@
 Imports Xunit
 
-''' <summary>入金入力's Enter key in its invoice list.</summary>
+''' <summary>入金入力: the Enter key in its invoice list, and 保存 after a refused one.</summary>
 Public Class NyukinEnterTest
+
+    ''' <summary>Shows the screen for the company and searches May 2024's unpaid invoices by invoice date.</summary>
+    Private Shared Sub Search(form As seikyu.Frm_entry_nyukin, company As String)
+        form.SetValue(CObj(InvoiceTest.Gloval(company)))
+        form.Show()
+        InvoiceTest.Find(Of RadioButton)(form, "rb_dt2").Checked = True
+        InvoiceTest.Find(Of RadioButton)(form, "rb_seikyudt").Checked = True
+        InvoiceTest.Find(Of RadioButton)(form, "rb_minyukin").Checked = True
+        InvoiceTest.Find(Of TextBox)(form, "txt_dts").Text = "2024/05/01"
+        InvoiceTest.Find(Of TextBox)(form, "txt_dte").Text = "2024/05/31"
+        InvoiceTest.Find(Of Button)(form, "cb_search").PerformClick()
+    End Sub
 
     <Fact>
     Public Sub EnterAfterAnAmountInTheLastInvoiceRowMovesOnAndThePaymentSaves()
@@ -9,14 +21,7 @@ Public Class NyukinEnterTest
         InvoiceTest.Invoice("895", 1, 1001, 1000, 500, "0", False)
         Dim messages = Dialogs.CollectMessages()
         Using form As New seikyu.Frm_entry_nyukin
-            form.SetValue(CObj(InvoiceTest.Gloval("895")))
-            form.Show()
-            InvoiceTest.Find(Of RadioButton)(form, "rb_dt2").Checked = True
-            InvoiceTest.Find(Of RadioButton)(form, "rb_seikyudt").Checked = True
-            InvoiceTest.Find(Of RadioButton)(form, "rb_minyukin").Checked = True
-            InvoiceTest.Find(Of TextBox)(form, "txt_dts").Text = "2024/05/01"
-            InvoiceTest.Find(Of TextBox)(form, "txt_dte").Text = "2024/05/31"
-            InvoiceTest.Find(Of Button)(form, "cb_search").PerformClick()
+            Search(form, "895")
             Dim grid = InvoiceTest.Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list")
             Dim sheet = grid.ActiveSheet
             ' The last invoice row sits above the total row.
@@ -41,14 +46,7 @@ Public Class NyukinEnterTest
         InvoiceTest.Invoice("896", 2, 1002, 2000, 0, "0", False)
         Dim messages = Dialogs.CollectMessages()
         Using form As New seikyu.Frm_entry_nyukin
-            form.SetValue(CObj(InvoiceTest.Gloval("896")))
-            form.Show()
-            InvoiceTest.Find(Of RadioButton)(form, "rb_dt2").Checked = True
-            InvoiceTest.Find(Of RadioButton)(form, "rb_seikyudt").Checked = True
-            InvoiceTest.Find(Of RadioButton)(form, "rb_minyukin").Checked = True
-            InvoiceTest.Find(Of TextBox)(form, "txt_dts").Text = "2024/05/01"
-            InvoiceTest.Find(Of TextBox)(form, "txt_dte").Text = "2024/05/31"
-            InvoiceTest.Find(Of Button)(form, "cb_search").PerformClick()
+            Search(form, "896")
             Dim grid = InvoiceTest.Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list")
             Dim sheet = grid.ActiveSheet
             Dim type = Sub(row As Integer, column As Integer, text As String)

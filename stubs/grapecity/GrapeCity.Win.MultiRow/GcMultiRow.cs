@@ -413,8 +413,11 @@ namespace GrapeCity.Win.MultiRow
         void MoveTo(int row, int cell)
         {
             if (row < 0 || row >= Rows.Count) return;
-            if (row == current.RowIndex && cell == current.CellIndex && (entered.RowIndex != row || entered.CellIndex != cell) && CurrentCell != null) { entered = current; CellEnter?.Invoke(this, new CellEventArgs(row, cell, CurrentCell.Name)); }
-            if (row == current.RowIndex && cell == current.CellIndex) { BeginEditIfNeeded(); return; }
+            if (row == current.RowIndex && cell == current.CellIndex)
+            {
+                if ((entered.RowIndex != row || entered.CellIndex != cell) && CurrentCell != null) { entered = current; CellEnter?.Invoke(this, new CellEventArgs(row, cell, CurrentCell.Name)); }
+                BeginEditIfNeeded(); return;
+            }
             var old = CurrentCell;
             if (old != null)
             {
