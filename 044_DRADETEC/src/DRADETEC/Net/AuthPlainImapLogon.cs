@@ -52,12 +52,12 @@ namespace DRADETEC.Net
                     Send = System.Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(userId + "\0" + userId + "\0" + password));
                     step = 2;
                     return true;
-                // Step 2 treats the server's next reply as success without reading it, and it ends
+                // Step 2 reads the server's tagged reply to decide success, and it ends
                 // the exchange.
                 case 2:
                     Send = null;
                     step = 3;
-                    logon = true;
+                    logon = IsTaggedOk(Receive);
                     return false;
                 // After the exchange has finished, further calls send nothing until Initialize
                 // resets the step.
@@ -66,6 +66,15 @@ namespace DRADETEC.Net
                     return false;
             }
             
+        }
+        internal static bool IsTaggedOk(string reply)
+        {
+            if (reply == null) return false;
+            string[] lines = reply.Split(new[] { '\r', '\n' }, System.StringSplitOptions.RemoveEmptyEntries);
+            if (lines.Length == 0) return false;
+            string[] parts = lines[lines.Length - 1].Trim().Split(' ');
+            return parts.Length >= 2 && parts[0] != "*" && parts[0] != "+"
+                && string.Equals(parts[1], "OK", System.StringComparison.OrdinalIgnoreCase);
         }
         /// <summary>
         /// iMAPの認証成功か失敗か
