@@ -59,12 +59,12 @@ namespace DRADETEC.Net
 
                     this.step = 2;
                     return true;
-                // Step 2 treats the server's next reply as success without reading it, and it ends
+                // Step 2 reads the server's tagged reply to decide success, and it ends
                 // the exchange.
                 case 2:
                     Send = null;
                     this.step = 3;
-                    this.logon = true;
+                    this.logon = AuthPlainImapLogon.IsTaggedOk(Receive);
                     return false;
                 // After the exchange has finished, further calls send nothing until Initialize
                 // resets the step.
