@@ -23,13 +23,16 @@ namespace DRADETEC.Net
         protected virtual void OnBodyDataReceive(DataReceiveArgs e)
         {
             // Handlers are copied nowhere, so one could unsubscribe between the null check and the
-            // invoke. BeginInvoke works only on a delegate with a single target; with several
-            // subscribers it throws.
+            // invoke. BeginInvoke works only on a delegate with a single target, so each
+            // subscriber is invoked on its own.
             if (this.BodyDataReceive != null)
             {
                 if (this.invokeAsync)
                 {
-                    this.BodyDataReceive.BeginInvoke(this, e, null, null);
+                    foreach (DataReceiveHandler handler in this.BodyDataReceive.GetInvocationList())
+                    {
+                        handler.BeginInvoke(this, e, null, null);
+                    }
                 }
                 else
                 {
@@ -54,7 +57,10 @@ namespace DRADETEC.Net
             {
                 if (this.invokeAsync)
                 {
-                    this.HeaderDataReceive.BeginInvoke(this, e, null, null);
+                    foreach (DataReceiveHandler handler in this.HeaderDataReceive.GetInvocationList())
+                    {
+                        handler.BeginInvoke(this, e, null, null);
+                    }
                 }
                 else
                 {
@@ -78,7 +84,10 @@ namespace DRADETEC.Net
             // caller's thread.
             if (this.BodyLoaded != null)
             {
-                this.BodyLoaded.BeginInvoke(this, e, null, null);
+                foreach (System.EventHandler handler in this.BodyLoaded.GetInvocationList())
+                {
+                    handler.BeginInvoke(this, e, null, null);
+                }
             }
         }
 
@@ -97,7 +106,10 @@ namespace DRADETEC.Net
             // cast it to read the error state.
             if (this.HeaderLoaded != null)
             {
-                this.HeaderLoaded.BeginInvoke(this, e, null, null);
+                foreach (System.EventHandler handler in this.HeaderLoaded.GetInvocationList())
+                {
+                    handler.BeginInvoke(this, e, null, null);
+                }
             }
         }
         /// <summary>
