@@ -48,4 +48,13 @@ Public Class MailTest
         Assert.Contains("送信メールサーバー(SMTP)が設定されていません。", messages)
     End Sub
 
+    <Fact>
+    Public Sub AnAttachmentNamedInAnUnknownCharsetDoesNotStopTheMailBeingRead()
+        Dim mail = String.Join(vbCrLf, "Subject: order", "Content-Type: multipart/mixed; boundary=""b""", "", "--b", "Content-Type: text/plain; charset=us-ascii", "", "order body", "--b",
+                               "Content-Type: text/csv", "Content-Disposition: attachment; filename*=x-unknown''order.csv", "", "1,2", "--b--", "")
+        Dim reader As New MailReader(New MemoryStream(Text.Encoding.ASCII.GetBytes(mail)), False)
+        Assert.Equal("order body", reader.MainText)
+        Assert.Equal(1, reader.Files.Count)
+    End Sub
+
 End Class

@@ -117,7 +117,13 @@ internal class HeaderField {
 
             // byte[]からstringに変換
             // 取得したエンコーディングで変換
-            string text = System.Text.Encoding.GetEncoding(encodingName).GetString(buffer.ToArray());
+            string text;
+            try {
+                text = System.Text.Encoding.GetEncoding(encodingName).GetString(buffer.ToArray());
+            } catch(ArgumentException) {
+                // 不明なエンコーディング名の場合は元の文字列をそのまま返す
+                text = string.Join(string.Empty, values);
+            }
 
             return text;
         }
