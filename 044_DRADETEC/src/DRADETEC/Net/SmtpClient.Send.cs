@@ -10,24 +10,24 @@ namespace DRADETEC.Net {
         ///  サーバへ接続し、EHLO(HELO)、必要ならSTARTTLSと認証を行います。
         /// </summary>
         public bool Connect() {
-            lock (this.sym_ConnectLockObj) {
-                if (this.sym_isConnected)
+            lock (this.connectLockObj) {
+                if (this.isConnected)
                     return true;
                 try {
-                    this.sym_Connect = new SmtpConnection(this.sym_HostName, this.sym_Port, this.sym_TimeOutSec, this.sym_MessageLog);
-                    this.sym_Connect.Sent += new MessageSendHandler(this.Connection_MessageSend);
-                    this.sym_Connect.Received += new MessageReceiveHandler(this.Connection_MessageReceive);
+                    this.connection = new SmtpConnection(this.hostName, this.port, this.timeOutSec, this.messageLog);
+                    this.connection.Sent += new MessageSendHandler(this.Connection_MessageSend);
+                    this.connection.Received += new MessageReceiveHandler(this.Connection_MessageReceive);
                     RemoteCertificateValidationCallback callback = new RemoteCertificateValidationCallback(this.ValidateServerCertificate);
-                    if (this.sym_AuthProtocol == AuthenticationProtocols.Ssl || this.sym_AuthProtocol == AuthenticationProtocols.Ssl3)
-                        this.sym_Connect.ConnectSecure(callback);
+                    if (this.authProtocol == AuthenticationProtocols.Ssl || this.authProtocol == AuthenticationProtocols.Ssl3)
+                        this.connection.ConnectSecure(callback);
                     else
-                        this.sym_Connect.Connect();
+                        this.connection.Connect();
 
                     SmtpCommand hello = this.Hello();
-                    if (this.sym_AuthProtocol == AuthenticationProtocols.Tls) {
+                    if (this.authProtocol == AuthenticationProtocols.Tls) {
                         if (this.Run(new StartTlsCommand()).HasError)
                             return this.Fail();
-                        this.sym_Connect.StartTls(callback);
+                        this.connection.StartTls(callback);
                         hello = this.Hello();
                     }
                     if (hello.HasError)
@@ -36,7 +36,7 @@ namespace DRADETEC.Net {
 
                     if (!this.LogOn(hello.ReceiveMessage))
                         return this.Fail();
-                    this.sym_isConnected = true;
+                    this.isConnected = true;
                     return true;
                 } catch (Exception) {
                     return this.Fail();
@@ -48,7 +48,7 @@ namespace DRADETEC.Net {
         ///  メールを送信します。
         /// </summary>
         public void SendMail(MailWriter Mail) {
-            if (!this.sym_isConnected)
+            if (!this.isConnected)
                 throw new InvalidOperationException("サーバに接続されていません。");
             this.Check(new MailFromCommand(Mail.FromAddress));
             foreach (string address in Mail.ToAddressList) {
@@ -70,11 +70,11 @@ namespace DRADETEC.Net {
         }
 
         private bool LogOn(string receive) {
-            this.sym_LogOnProc.Initialize();
+            this.logOnProc.Initialize();
             bool hasNext;
             do {
                 string send, logMessage;
-                hasNext = this.sym_LogOnProc.Connection(receive, out send, out logMessage);
+                hasNext = this.logOnProc.Connection(receive, out send, out logMessage);
                 if (send == null)
                     break;
                 SmtpCommand step = this.Run(new LineCommand(send, logMessage));
@@ -82,20 +82,20 @@ namespace DRADETEC.Net {
                     return false;
                 receive = step.ReceiveMessage;
             } while (hasNext);
-            this.sym_isLoggedOn = this.sym_LogOnProc.Logon;
-            return this.sym_isLoggedOn;
+            this.isLoggedOn = this.logOnProc.Logon;
+            return this.isLoggedOn;
         }
 
         private void ReadMaxMailSize(string ehloReply) {
             foreach (string line in ehloReply.Split('\n')) {
                 string text = line.Trim();
                 if (text.Length > 9 && text.Substring(4).StartsWith("SIZE ", StringComparison.OrdinalIgnoreCase))
-                    int.TryParse(text.Substring(9).Trim(), out this.sym_MaxMailSize);
+                    int.TryParse(text.Substring(9).Trim(), out this.maxMailSize);
             }
         }
 
         private SmtpCommand Run(SmtpCommand command) {
-            this.sym_Connect.ExecuteCommand(command);
+            this.connection.ExecuteCommand(command);
             return command;
         }
 
@@ -105,12 +105,12 @@ namespace DRADETEC.Net {
         }
 
         private bool Fail() {
-            if (this.sym_Connect != null) {
-                this.sym_Connect.Disconnect();
-                this.sym_Connect = null;
+            if (this.connection != null) {
+                this.connection.Disconnect();
+                this.connection = null;
             }
-            this.sym_isConnected = false;
-            this.sym_isLoggedOn = false;
+            this.isConnected = false;
+            this.isLoggedOn = false;
             return false;
         }
     }

@@ -13,47 +13,47 @@ namespace DRADETEC.Net {
         /// <summary>
         ///  ログオン操作。
         /// </summary>
-        private ISmtpLogon sym_LogOnProc;
+        private ISmtpLogon logOnProc;
         /// <summary>
         ///  接続先のホスト名。
         /// </summary>
-        private string sym_HostName;
+        private string hostName;
         /// <summary>
         ///  接続先のポート。
         /// </summary>
-        private int sym_Port;
+        private int port;
         /// <summary>
         ///  送受信のタイムアウト時間(秒単位)。
         /// </summary>
-        private int sym_TimeOutSec;
+        private int timeOutSec;
         /// <summary>
         ///  接続状態かどうか。
         /// </summary>
-        private bool sym_isConnected;
+        private bool isConnected;
         /// <summary>
         ///  送受信ログ。
         /// </summary>
-        private MessageLog sym_MessageLog;
+        private MessageLog messageLog;
         /// <summary>
         ///  サーバとの接続。
         /// </summary>
-        private SmtpConnection sym_Connect;
+        private SmtpConnection connection;
         /// <summary>
         ///  接続処理の排他に使用するオブジェクト。
         /// </summary>
-        private readonly object sym_ConnectLockObj;
+        private readonly object connectLockObj;
         /// <summary>
         ///  接続先の最大メールサイズ。
         /// </summary>
-        private int sym_MaxMailSize;
+        private int maxMailSize;
         /// <summary>
         ///  検証する認証プロトコル。
         /// </summary>
-        private AuthenticationProtocols sym_AuthProtocol;
+        private AuthenticationProtocols authProtocol;
         /// <summary>
         ///  ログオン済みかどうか。
         /// </summary>
-        private bool sym_isLoggedOn;
+        private bool isLoggedOn;
 
         #region イベント
 
@@ -118,7 +118,7 @@ namespace DRADETEC.Net {
         ///  接続先の最大メールサイズを取得します。
         /// </summary>
         public int MaxMailSize {
-            get { return this.sym_MaxMailSize; }
+            get { return this.maxMailSize; }
         }
 
         /// <summary>
@@ -128,14 +128,14 @@ namespace DRADETEC.Net {
         ///  メールログを参照してください。
         /// </remarks>
         public MessageLog MessageLog {
-            get { return this.sym_MessageLog; }
+            get { return this.messageLog; }
         }
 
         /// <summary>
         ///  接続先のホスト名を取得します。
         /// </summary>
         public string HostName {
-            get { return this.sym_HostName; }
+            get { return this.hostName; }
         }
 
         /// <summary>
@@ -148,11 +148,11 @@ namespace DRADETEC.Net {
         public int TimeOutInterval {
             // The value is in seconds and is passed on to a live connection at once; later
             // connections take it when created.
-            get { return this.sym_TimeOutSec; }
+            get { return this.timeOutSec; }
             set {
-                this.sym_TimeOutSec = value;
-                if (this.sym_Connect != null)
-                    this.sym_Connect.TimeOut = this.sym_TimeOutSec;
+                this.timeOutSec = value;
+                if (this.connection != null)
+                    this.connection.TimeOut = this.timeOutSec;
             }
 
         }
@@ -161,8 +161,8 @@ namespace DRADETEC.Net {
         ///  検証する認証プロトコルを取得、設定します。
         /// </summary>
         public AuthenticationProtocols AuthenticationProtocol {
-            get { return this.sym_AuthProtocol; }
-            set { this.sym_AuthProtocol = value; }
+            get { return this.authProtocol; }
+            set { this.authProtocol = value; }
         }
 
         /// <summary>
@@ -170,7 +170,7 @@ namespace DRADETEC.Net {
         /// </summary>
         public bool IsEncrypted {
             get {
-                if (this.sym_Connect != null && this.sym_Connect.IsSecure == true) {
+                if (this.connection != null && this.connection.IsSecure == true) {
                     return true;
                 } else {
                     return false;
@@ -182,7 +182,7 @@ namespace DRADETEC.Net {
         ///  このインスタンスが接続状態かどうかを取得します。
         /// </summary>
         public bool Connected {
-            get { return this.sym_isConnected; }
+            get { return this.isConnected; }
         }
 
         /// <summary>
@@ -222,25 +222,25 @@ namespace DRADETEC.Net {
         /// <param name="SmtpLogon">ユーザ認証のログオン操作
         /// </param>
         public SmtpClient(string HostName, int Port, ISmtpLogon SmtpLogon) {
-            // Without a logon object a DefaultSmtpLogon is used, so sym_LogOnProc is never null.
+            // Without a logon object a DefaultSmtpLogon is used, so logOnProc is never null.
             if (SmtpLogon != null) {
-                this.sym_LogOnProc = SmtpLogon;
+                this.logOnProc = SmtpLogon;
             } else {
-                this.sym_LogOnProc = new DefaultSmtpLogon();
+                this.logOnProc = new DefaultSmtpLogon();
             }
 
-            this.sym_HostName = HostName;
-            this.sym_Port = Port;
+            this.hostName = HostName;
+            this.port = Port;
             // The default timeout is 20 seconds, and 0 for the maximum size means no size is known
             // yet.
-            this.sym_TimeOutSec = 20;
-            this.sym_isConnected = false;
-            this.sym_AuthProtocol = AuthenticationProtocols.None;
-            this.sym_MessageLog = new MessageLog();
-            this.sym_ConnectLockObj = new object();
+            this.timeOutSec = 20;
+            this.isConnected = false;
+            this.authProtocol = AuthenticationProtocols.None;
+            this.messageLog = new MessageLog();
+            this.connectLockObj = new object();
 
-            this.sym_MaxMailSize = 0;
-            this.sym_isLoggedOn = false;
+            this.maxMailSize = 0;
+            this.isLoggedOn = false;
         }
 
         /// <summary>
@@ -252,16 +252,16 @@ namespace DRADETEC.Net {
         public void Close() {
             // QUIT is sent only while a connection object exists, so Close can be called more than
             // once.
-            if (this.sym_Connect != null) {
+            if (this.connection != null) {
                 DRADETEC.Smtp.Command.QuitCommand command = new DRADETEC.Smtp.Command.QuitCommand();
-                this.sym_Connect.ExecuteCommand(command);
-                this.sym_Connect.Disconnect();
-                this.sym_Connect = null;
-                this.sym_isConnected = false;
+                this.connection.ExecuteCommand(command);
+                this.connection.Disconnect();
+                this.connection = null;
+                this.isConnected = false;
             }
             // The maximum size is cleared even when no connection existed, because it belongs to a
             // single session.
-            this.sym_MaxMailSize = 0;
+            this.maxMailSize = 0;
         }
 
         private void Connection_MessageSend(object sender, MessageArgs e) {
