@@ -251,15 +251,15 @@ Public Class Cls_company
 
             ' When the column is blank, autoImport_time defaults to 20.
             If dr("autoimport_time").ToString <> Nothing Then
-                autoImport_time_ = BlankCheckValue(dr("autoimport_time"), TypeS.TypeL2)
+                autoImport_time_ = BlankCheckValue(dr("autoimport_time"), TypeS.Num)
             Else
                 autoImport_time_ = 20
             End If
 
             ' The result is always "0" or "1". A blank or "0" gives "0", and any other stored
             ' value, such as "2", gives "1".
-            If BlankCheckValue(dr("bank_yutyo_kbn"), TypeS.TypeS).ToString = "0" Or
-                BlankCheckValue(dr("bank_yutyo_kbn"), TypeS.TypeS).ToString = "" Then
+            If BlankCheckValue(dr("bank_yutyo_kbn"), TypeS.Str).ToString = "0" Or
+                BlankCheckValue(dr("bank_yutyo_kbn"), TypeS.Str).ToString = "" Then
                 bank_yutyo_kbn_ = "0"
             Else
                 bank_yutyo_kbn_ = "1"
@@ -267,37 +267,37 @@ Public Class Cls_company
 
             ' From here on, each field is overwritten on every row, whether the column is blank or
             ' not.
-            yubinaccount_no_ = BlankCheckValue(dr("yubinaccount_no"), TypeS.TypeS).ToString
+            yubinaccount_no_ = BlankCheckValue(dr("yubinaccount_no"), TypeS.Str).ToString
 
             ' A blank bank_kbn becomes "0". Any other value is kept as stored.
-            If BlankCheckValue(dr("bank_kbn"), TypeS.TypeS).ToString = "" Then
+            If BlankCheckValue(dr("bank_kbn"), TypeS.Str).ToString = "" Then
                 bank_kbn_ = "0"
             Else
-                bank_kbn_ = BlankCheckValue(dr("bank_kbn"), TypeS.TypeS).ToString
+                bank_kbn_ = BlankCheckValue(dr("bank_kbn"), TypeS.Str).ToString
             End If
 
-            bank_name_ = BlankCheckValue(dr("bank_name"), TypeS.TypeS).ToString
-            bank_siten_name_ = BlankCheckValue(dr("bank_siten_name"), TypeS.TypeS).ToString
-            bank_cd_ = BlankCheckValue(dr("bank_cd"), TypeS.TypeS).ToString
-            bank_siten_cd_ = BlankCheckValue(dr("bank_siten_cd"), TypeS.TypeS).ToString
+            bank_name_ = BlankCheckValue(dr("bank_name"), TypeS.Str).ToString
+            bank_siten_name_ = BlankCheckValue(dr("bank_siten_name"), TypeS.Str).ToString
+            bank_cd_ = BlankCheckValue(dr("bank_cd"), TypeS.Str).ToString
+            bank_siten_cd_ = BlankCheckValue(dr("bank_siten_cd"), TypeS.Str).ToString
 
             ' A blank koza_kbn becomes "0". Any other value is kept as stored.
-            If BlankCheckValue(dr("koza_kbn"), TypeS.TypeS).ToString = "" Then
+            If BlankCheckValue(dr("koza_kbn"), TypeS.Str).ToString = "" Then
                 koza_kbn_ = "0"
             Else
-                koza_kbn_ = BlankCheckValue(dr("koza_kbn"), TypeS.TypeS).ToString
+                koza_kbn_ = BlankCheckValue(dr("koza_kbn"), TypeS.Str).ToString
             End If
-            bank_koza_no_ = BlankCheckValue(dr("bank_koza_no"), TypeS.TypeS).ToString
-            dai_yubin_ = BlankCheckValue(dr("dai_yubin"), TypeS.TypeS).ToString
-            dai_add1_ = BlankCheckValue(dr("dai_add1"), TypeS.TypeS).ToString
-            dai_add2_ = BlankCheckValue(dr("dai_add2"), TypeS.TypeS).ToString
-            dai_add3_ = BlankCheckValue(dr("dai_add3"), TypeS.TypeS).ToString
-            dai_tel_ = BlankCheckValue(dr("dai_tel"), TypeS.TypeS).ToString
-            dai_name_ = BlankCheckValue(dr("dai_name"), TypeS.TypeS).ToString
+            bank_koza_no_ = BlankCheckValue(dr("bank_koza_no"), TypeS.Str).ToString
+            dai_yubin_ = BlankCheckValue(dr("dai_yubin"), TypeS.Str).ToString
+            dai_add1_ = BlankCheckValue(dr("dai_add1"), TypeS.Str).ToString
+            dai_add2_ = BlankCheckValue(dr("dai_add2"), TypeS.Str).ToString
+            dai_add3_ = BlankCheckValue(dr("dai_add3"), TypeS.Str).ToString
+            dai_tel_ = BlankCheckValue(dr("dai_tel"), TypeS.Str).ToString
+            dai_name_ = BlankCheckValue(dr("dai_name"), TypeS.Str).ToString
             ' The name is converted to katakana first and only then to narrow form, because
             ' hiragana has no half-width form. For example, full-width hiragana or katakana both
             ' come out as half-width katakana. Reversing the two calls would leave hiragana wide.
-            dai_koza_name_ = StrConv(StrConv(BlankCheckValue(dr("dai_koza_name"), TypeS.TypeS).ToString(), VbStrConv.Katakana), VbStrConv.Narrow)
+            dai_koza_name_ = StrConv(StrConv(BlankCheckValue(dr("dai_koza_name"), TypeS.Str).ToString(), VbStrConv.Katakana), VbStrConv.Narrow)
         Next
         ' The DataSet is disposed before the variable is reused for the slip type query.
         dsdata.Dispose()

@@ -114,62 +114,62 @@ Public Class Cls_Tyumon
             buno(3) = ""
             buy.Customer_name = ""
         Else
-            buno(3) = cmnModule.BlankCheckValue(buy.Customer_name, cmnModule.TypeS.VarChar)
+            buno(3) = cmnModule.BlankCheckValue(buy.Customer_name, cmnModule.TypeS.Str)
         End If
         If buy.Customer_kana = Nothing Then
             buno(4) = ""
             buy.Customer_kana = ""
         Else
-            buno(4) = cmnModule.BlankCheckValue(buy.Customer_kana, cmnModule.TypeS.VarChar)
+            buno(4) = cmnModule.BlankCheckValue(buy.Customer_kana, cmnModule.TypeS.Str)
         End If
         If buy.Customer_zip = Nothing Then
             buno(5) = ""
             buy.Customer_zip = ""
         Else
             ' Hyphens are dropped before storing, so "123-4567" is saved as "1234567".
-            buno(5) = cmnModule.BlankCheckValue(buy.Customer_zip, cmnModule.TypeS.VarChar).ToString.Replace("-", "")
+            buno(5) = cmnModule.BlankCheckValue(buy.Customer_zip, cmnModule.TypeS.Str).ToString.Replace("-", "")
         End If
         If buy.Customer_add1 = Nothing Then
             buno(6) = ""
             buy.Customer_add1 = ""
         Else
-            buno(6) = cmnModule.BlankCheckValue(buy.Customer_add1, cmnModule.TypeS.VarChar)
+            buno(6) = cmnModule.BlankCheckValue(buy.Customer_add1, cmnModule.TypeS.Str)
         End If
         If buy.Customer_add2 = Nothing Then
             buno(7) = ""
             buy.Customer_add2 = ""
         Else
-            buno(7) = cmnModule.BlankCheckValue(buy.Customer_add2, cmnModule.TypeS.VarChar)
+            buno(7) = cmnModule.BlankCheckValue(buy.Customer_add2, cmnModule.TypeS.Str)
         End If
         If buy.Customer_add3 = Nothing Then
             buno(8) = ""
             buy.Customer_add3 = ""
         Else
-            buno(8) = cmnModule.BlankCheckValue(buy.Customer_add3, cmnModule.TypeS.VarChar)
+            buno(8) = cmnModule.BlankCheckValue(buy.Customer_add3, cmnModule.TypeS.Str)
         End If
         If buy.Customer_tel = Nothing Then
             buno(9) = ""
             buy.Customer_tel = ""
         Else
-            buno(9) = cmnModule.BlankCheckValue(buy.Customer_tel, cmnModule.TypeS.VarChar)
+            buno(9) = cmnModule.BlankCheckValue(buy.Customer_tel, cmnModule.TypeS.Str)
         End If
         If buy.Customer_fax = Nothing Then
             buno(10) = ""
             buy.Customer_fax = ""
         Else
-            buno(10) = cmnModule.BlankCheckValue(buy.Customer_fax, cmnModule.TypeS.VarChar)
+            buno(10) = cmnModule.BlankCheckValue(buy.Customer_fax, cmnModule.TypeS.Str)
         End If
         If buy.Customer_keitai = Nothing Then
             buno(11) = ""
             buy.Customer_keitai = ""
         Else
-            buno(11) = cmnModule.BlankCheckValue(buy.Customer_keitai, cmnModule.TypeS.VarChar)
+            buno(11) = cmnModule.BlankCheckValue(buy.Customer_keitai, cmnModule.TypeS.Str)
         End If
         If buy.Customer_email = Nothing Then
             buno(12) = ""
             buy.Customer_email = ""
         Else
-            buno(12) = cmnModule.BlankCheckValue(buy.Customer_email, cmnModule.TypeS.VarChar)
+            buno(12) = cmnModule.BlankCheckValue(buy.Customer_email, cmnModule.TypeS.Str)
         End If
         ' The payment code is NULL here only until the status step below, which turns an empty
         ' code into "001".
@@ -177,19 +177,19 @@ Public Class Cls_Tyumon
             buno(13) = Nothing
             buy.Customer_nyukin = Nothing
         Else
-            buno(13) = cmnModule.BlankCheckValue(buy.Customer_nyukin, cmnModule.TypeS.VarChar)
+            buno(13) = cmnModule.BlankCheckValue(buy.Customer_nyukin, cmnModule.TypeS.Str)
         End If
         If buy.Customer_hurikomi = Nothing Then
             buno(14) = ""
             buy.Customer_hurikomi = ""
         Else
-            buno(14) = cmnModule.BlankCheckValue(buy.Customer_hurikomi, cmnModule.TypeS.VarChar)
+            buno(14) = cmnModule.BlankCheckValue(buy.Customer_hurikomi, cmnModule.TypeS.Str)
         End If
         If buy.Customer_tyukai = Nothing Then
             buno(15) = ""
             buy.Customer_tyukai = ""
         Else
-            buno(15) = cmnModule.BlankCheckValue(buy.Customer_tyukai, cmnModule.TypeS.VarChar)
+            buno(15) = cmnModule.BlankCheckValue(buy.Customer_tyukai, cmnModule.TypeS.Str)
         End If
 
         buno(16) = Date.Now.ToString("yyyy/MM/dd HH:mm:ss")
@@ -215,7 +215,7 @@ Public Class Cls_Tyumon
             buno(19) = ""
             buy.Customer_name2 = ""
         Else
-            buno(19) = cmnModule.BlankCheckValue(buy.Customer_name2, cmnModule.TypeS.VarChar)
+            buno(19) = cmnModule.BlankCheckValue(buy.Customer_name2, cmnModule.TypeS.Str)
         End If
         ' These columns get fixed starting values: Customer_koza "", nyukin_dt NULL, print_flg "0"
         ' and seikyu_print_dt NULL.
@@ -225,7 +225,7 @@ Public Class Cls_Tyumon
             buno(22) = "001"
             buy.keisyo = "001"
         Else
-            buno(22) = cmnModule.BlankCheckValue(buy.keisyo, cmnModule.TypeS.VarChar)
+            buno(22) = cmnModule.BlankCheckValue(buy.keisyo, cmnModule.TypeS.Str)
         End If
         buno(23) = Nothing
         buno(24) = "0"
@@ -233,7 +233,7 @@ Public Class Cls_Tyumon
             buno(25) = "1"
             buy.entry_kbn = "1"
         Else
-            buno(25) = cmnModule.BlankCheckValue(buy.entry_kbn, cmnModule.TypeS.VarChar)
+            buno(25) = cmnModule.BlankCheckValue(buy.entry_kbn, cmnModule.TypeS.Str)
         End If
         buno(26) = buy.company_cd
         buno(28) = Nothing
@@ -244,26 +244,26 @@ Public Class Cls_Tyumon
         If buy.biko = Nothing Then
             buno(31) = ""
         Else
-            buno(31) = cmnModule.BlankCheckValue(buy.biko, cmnModule.TypeS.VarChar)
+            buno(31) = cmnModule.BlankCheckValue(buy.biko, cmnModule.TypeS.Str)
         End If
 
         buno(32) = buy.seikyu_taisyo_flg
         If buy.tyui_flg = Nothing Then
             buno(33) = ""
         Else
-            buno(33) = cmnModule.BlankCheckValue(buy.tyui_flg, cmnModule.TypeS.VarChar)
+            buno(33) = cmnModule.BlankCheckValue(buy.tyui_flg, cmnModule.TypeS.Str)
         End If
         If buy.Customer_tel2 = Nothing Then
             buno(34) = ""
             buy.Customer_tel2 = ""
         Else
-            buno(34) = cmnModule.BlankCheckValue(buy.Customer_tel2, cmnModule.TypeS.VarChar)
+            buno(34) = cmnModule.BlankCheckValue(buy.Customer_tel2, cmnModule.TypeS.Str)
         End If
         If buy.web_orderno = Nothing Then
             buno(35) = ""
             buy.web_orderno = ""
         Else
-            buno(35) = cmnModule.BlankCheckValue(buy.web_orderno, cmnModule.TypeS.VarChar)
+            buno(35) = cmnModule.BlankCheckValue(buy.web_orderno, cmnModule.TypeS.Str)
         End If
         ' The column order must match the buno indexes exactly, because OleDb binds ? markers by
         ' position and ignores the @col names. The 36 markers cover slots 0 to 35, and the
@@ -419,62 +419,62 @@ Public Class Cls_Tyumon
             addatas(4) = ""
             buydetail.Customer_name = ""
         Else
-            addatas(4) = cmnModule.BlankCheckValue(buydetail.Customer_name, cmnModule.TypeS.VarChar)
+            addatas(4) = cmnModule.BlankCheckValue(buydetail.Customer_name, cmnModule.TypeS.Str)
         End If
         If buydetail.Customer_kana = Nothing Then
             addatas(5) = ""
             buydetail.Customer_kana = ""
         Else
-            addatas(5) = cmnModule.BlankCheckValue(buydetail.Customer_kana, cmnModule.TypeS.VarChar)
+            addatas(5) = cmnModule.BlankCheckValue(buydetail.Customer_kana, cmnModule.TypeS.Str)
         End If
         If buydetail.Customer_zip = Nothing Then
             addatas(6) = ""
             buydetail.Customer_zip = ""
         Else
-            addatas(6) = cmnModule.BlankCheckValue(buydetail.Customer_zip, cmnModule.TypeS.VarChar).ToString.Replace("-", "")
+            addatas(6) = cmnModule.BlankCheckValue(buydetail.Customer_zip, cmnModule.TypeS.Str).ToString.Replace("-", "")
         End If
         If buydetail.Customer_add1 = Nothing Then
             addatas(7) = ""
             buydetail.Customer_add1 = ""
         Else
-            addatas(7) = cmnModule.BlankCheckValue(buydetail.Customer_add1, cmnModule.TypeS.VarChar)
+            addatas(7) = cmnModule.BlankCheckValue(buydetail.Customer_add1, cmnModule.TypeS.Str)
         End If
         If buydetail.Customer_add2 = Nothing Then
             addatas(8) = ""
             buydetail.Customer_add2 = ""
         Else
-            addatas(8) = cmnModule.BlankCheckValue(buydetail.Customer_add2, cmnModule.TypeS.VarChar)
+            addatas(8) = cmnModule.BlankCheckValue(buydetail.Customer_add2, cmnModule.TypeS.Str)
         End If
         If buydetail.Customer_add3 = Nothing Then
             addatas(9) = ""
             buydetail.Customer_add3 = ""
         Else
-            addatas(9) = cmnModule.BlankCheckValue(buydetail.Customer_add3, cmnModule.TypeS.VarChar)
+            addatas(9) = cmnModule.BlankCheckValue(buydetail.Customer_add3, cmnModule.TypeS.Str)
         End If
         If buydetail.Customer_tel = Nothing Then
             addatas(10) = ""
             buydetail.Customer_tel = ""
         Else
-            addatas(10) = cmnModule.BlankCheckValue(buydetail.Customer_tel, cmnModule.TypeS.VarChar)
+            addatas(10) = cmnModule.BlankCheckValue(buydetail.Customer_tel, cmnModule.TypeS.Str)
         End If
         If buydetail.Customer_fax = Nothing Then
             addatas(11) = ""
             buydetail.Customer_fax = ""
         Else
-            addatas(11) = cmnModule.BlankCheckValue(buydetail.Customer_fax, cmnModule.TypeS.VarChar)
+            addatas(11) = cmnModule.BlankCheckValue(buydetail.Customer_fax, cmnModule.TypeS.Str)
         End If
         If buydetail.Customer_keitai = Nothing Then
             addatas(12) = ""
             buydetail.Customer_keitai = ""
         Else
-            addatas(12) = cmnModule.BlankCheckValue(buydetail.Customer_keitai, cmnModule.TypeS.VarChar)
+            addatas(12) = cmnModule.BlankCheckValue(buydetail.Customer_keitai, cmnModule.TypeS.Str)
         End If
 
         If buydetail.Customer_email = Nothing Then
             addatas(13) = ""
             buydetail.Customer_email = ""
         Else
-            addatas(13) = cmnModule.BlankCheckValue(buydetail.Customer_email, cmnModule.TypeS.VarChar)
+            addatas(13) = cmnModule.BlankCheckValue(buydetail.Customer_email, cmnModule.TypeS.Str)
         End If
 
         addatas(14) = Date.Now.ToString("yyyy/MM/dd HH:mm:ss")
@@ -484,7 +484,7 @@ Public Class Cls_Tyumon
             addatas(16) = ""
             buydetail.Customer_name2 = ""
         Else
-            addatas(16) = cmnModule.BlankCheckValue(buydetail.Customer_name2, cmnModule.TypeS.VarChar)
+            addatas(16) = cmnModule.BlankCheckValue(buydetail.Customer_name2, cmnModule.TypeS.Str)
         End If
         addatas(17) = buydetail.syohin_id1
         ' Quantity 1 defaults to 1, while quantities 2 and 3 default to 0.
@@ -712,43 +712,43 @@ Public Class Cls_Tyumon
             addatas(57) = ""
             buydetail.Customer_tel2 = ""
         Else
-            addatas(57) = cmnModule.BlankCheckValue(buydetail.Customer_tel2, cmnModule.TypeS.VarChar)
+            addatas(57) = cmnModule.BlankCheckValue(buydetail.Customer_tel2, cmnModule.TypeS.Str)
         End If
         If buydetail.yprisize = Nothing Then
             addatas(58) = ""
             buydetail.yprisize = ""
         Else
-            addatas(58) = cmnModule.BlankCheckValue(buydetail.yprisize, cmnModule.TypeS.VarChar)
+            addatas(58) = cmnModule.BlankCheckValue(buydetail.yprisize, cmnModule.TypeS.Str)
         End If
         If buydetail.kibo_biko = Nothing Then
             addatas(59) = ""
             buydetail.kibo_biko = ""
         Else
-            addatas(59) = cmnModule.BlankCheckValue(buydetail.kibo_biko, cmnModule.TypeS.VarChar)
+            addatas(59) = cmnModule.BlankCheckValue(buydetail.kibo_biko, cmnModule.TypeS.Str)
         End If
         If buydetail.jikan_biko = Nothing Then
             addatas(60) = ""
             buydetail.jikan_biko = ""
         Else
-            addatas(60) = cmnModule.BlankCheckValue(buydetail.jikan_biko, cmnModule.TypeS.VarChar)
+            addatas(60) = cmnModule.BlankCheckValue(buydetail.jikan_biko, cmnModule.TypeS.Str)
         End If
         If buydetail.rakuten_hasoucoment1 = Nothing Then
             addatas(61) = ""
             buydetail.rakuten_hasoucoment1 = ""
         Else
-            addatas(61) = cmnModule.BlankCheckValue(buydetail.rakuten_hasoucoment1, cmnModule.TypeS.VarChar)
+            addatas(61) = cmnModule.BlankCheckValue(buydetail.rakuten_hasoucoment1, cmnModule.TypeS.Str)
         End If
         If buydetail.rakuten_hasoucoment2 = Nothing Then
             addatas(62) = ""
             buydetail.rakuten_hasoucoment2 = ""
         Else
-            addatas(62) = cmnModule.BlankCheckValue(buydetail.rakuten_hasoucoment2, cmnModule.TypeS.VarChar)
+            addatas(62) = cmnModule.BlankCheckValue(buydetail.rakuten_hasoucoment2, cmnModule.TypeS.Str)
         End If
         If buydetail.rakuten_hasoucoment3 = Nothing Then
             addatas(63) = ""
             buydetail.rakuten_hasoucoment3 = ""
         Else
-            addatas(63) = cmnModule.BlankCheckValue(buydetail.rakuten_hasoucoment3, cmnModule.TypeS.VarChar)
+            addatas(63) = cmnModule.BlankCheckValue(buydetail.rakuten_hasoucoment3, cmnModule.TypeS.Str)
         End If
 
         ' The column order must match the addatas indexes, because OleDb binds ? by position. Slot
@@ -889,62 +889,62 @@ Public Class Cls_Tyumon
             addatas(1) = ""
             buydetail.Customer_name = ""
         Else
-            addatas(1) = cmnModule.BlankCheckValue(buydetail.Customer_name, cmnModule.TypeS.VarChar)
+            addatas(1) = cmnModule.BlankCheckValue(buydetail.Customer_name, cmnModule.TypeS.Str)
         End If
         If buydetail.Customer_kana = Nothing Then
             addatas(2) = ""
             buydetail.Customer_kana = ""
         Else
-            addatas(2) = cmnModule.BlankCheckValue(buydetail.Customer_kana, cmnModule.TypeS.VarChar)
+            addatas(2) = cmnModule.BlankCheckValue(buydetail.Customer_kana, cmnModule.TypeS.Str)
         End If
         If buydetail.Customer_zip = Nothing Then
             addatas(3) = ""
             buydetail.Customer_zip = ""
         Else
-            addatas(3) = cmnModule.BlankCheckValue(buydetail.Customer_zip, cmnModule.TypeS.VarChar).ToString.Replace("-", "")
+            addatas(3) = cmnModule.BlankCheckValue(buydetail.Customer_zip, cmnModule.TypeS.Str).ToString.Replace("-", "")
         End If
         If buydetail.Customer_add1 = Nothing Then
             addatas(4) = ""
             buydetail.Customer_add1 = ""
         Else
-            addatas(4) = cmnModule.BlankCheckValue(buydetail.Customer_add1, cmnModule.TypeS.VarChar)
+            addatas(4) = cmnModule.BlankCheckValue(buydetail.Customer_add1, cmnModule.TypeS.Str)
         End If
         If buydetail.Customer_add2 = Nothing Then
             addatas(5) = ""
             buydetail.Customer_add2 = ""
         Else
-            addatas(5) = cmnModule.BlankCheckValue(buydetail.Customer_add2, cmnModule.TypeS.VarChar)
+            addatas(5) = cmnModule.BlankCheckValue(buydetail.Customer_add2, cmnModule.TypeS.Str)
         End If
         If buydetail.Customer_add3 = Nothing Then
             addatas(6) = ""
             buydetail.Customer_add3 = ""
         Else
-            addatas(6) = cmnModule.BlankCheckValue(buydetail.Customer_add3, cmnModule.TypeS.VarChar)
+            addatas(6) = cmnModule.BlankCheckValue(buydetail.Customer_add3, cmnModule.TypeS.Str)
         End If
         If buydetail.Customer_tel = Nothing Then
             addatas(7) = ""
             buydetail.Customer_tel = ""
         Else
-            addatas(7) = cmnModule.BlankCheckValue(buydetail.Customer_tel, cmnModule.TypeS.VarChar)
+            addatas(7) = cmnModule.BlankCheckValue(buydetail.Customer_tel, cmnModule.TypeS.Str)
         End If
         If buydetail.Customer_fax = Nothing Then
             addatas(8) = ""
             buydetail.Customer_fax = ""
         Else
-            addatas(8) = cmnModule.BlankCheckValue(buydetail.Customer_fax, cmnModule.TypeS.VarChar)
+            addatas(8) = cmnModule.BlankCheckValue(buydetail.Customer_fax, cmnModule.TypeS.Str)
         End If
         If buydetail.Customer_keitai = Nothing Then
             addatas(9) = ""
             buydetail.Customer_keitai = ""
         Else
-            addatas(9) = cmnModule.BlankCheckValue(buydetail.Customer_keitai, cmnModule.TypeS.VarChar)
+            addatas(9) = cmnModule.BlankCheckValue(buydetail.Customer_keitai, cmnModule.TypeS.Str)
         End If
 
         If buydetail.Customer_email = Nothing Then
             addatas(10) = ""
             buydetail.Customer_email = ""
         Else
-            addatas(10) = cmnModule.BlankCheckValue(buydetail.Customer_email, cmnModule.TypeS.VarChar)
+            addatas(10) = cmnModule.BlankCheckValue(buydetail.Customer_email, cmnModule.TypeS.Str)
         End If
 
         addatas(11) = Date.Now.ToString("yyyy/MM/dd HH:mm:ss")
@@ -952,7 +952,7 @@ Public Class Cls_Tyumon
             addatas(12) = ""
             buydetail.Customer_name2 = ""
         Else
-            addatas(12) = cmnModule.BlankCheckValue(buydetail.Customer_name2, cmnModule.TypeS.VarChar)
+            addatas(12) = cmnModule.BlankCheckValue(buydetail.Customer_name2, cmnModule.TypeS.Str)
         End If
         addatas(13) = buydetail.syohin_id1
         If buydetail.Syohin_su1 = Nothing Then
@@ -1170,7 +1170,7 @@ Public Class Cls_Tyumon
             addatas(52) = ""
             buydetail.Customer_tel2 = ""
         Else
-            addatas(52) = cmnModule.BlankCheckValue(buydetail.Customer_tel2, cmnModule.TypeS.VarChar)
+            addatas(52) = cmnModule.BlankCheckValue(buydetail.Customer_tel2, cmnModule.TypeS.Str)
         End If
 
 
@@ -1178,37 +1178,37 @@ Public Class Cls_Tyumon
             addatas(53) = ""
             buydetail.yprisize = ""
         Else
-            addatas(53) = cmnModule.BlankCheckValue(buydetail.yprisize, cmnModule.TypeS.VarChar)
+            addatas(53) = cmnModule.BlankCheckValue(buydetail.yprisize, cmnModule.TypeS.Str)
         End If
         If buydetail.kibo_biko = Nothing Then
             addatas(54) = ""
             buydetail.kibo_biko = ""
         Else
-            addatas(54) = cmnModule.BlankCheckValue(buydetail.kibo_biko, cmnModule.TypeS.VarChar)
+            addatas(54) = cmnModule.BlankCheckValue(buydetail.kibo_biko, cmnModule.TypeS.Str)
         End If
         If buydetail.jikan_biko = Nothing Then
             addatas(55) = ""
             buydetail.jikan_biko = ""
         Else
-            addatas(55) = cmnModule.BlankCheckValue(buydetail.jikan_biko, cmnModule.TypeS.VarChar)
+            addatas(55) = cmnModule.BlankCheckValue(buydetail.jikan_biko, cmnModule.TypeS.Str)
         End If
         If buydetail.rakuten_hasoucoment1 = Nothing Then
             addatas(56) = ""
             buydetail.rakuten_hasoucoment1 = ""
         Else
-            addatas(56) = cmnModule.BlankCheckValue(buydetail.rakuten_hasoucoment1, cmnModule.TypeS.VarChar)
+            addatas(56) = cmnModule.BlankCheckValue(buydetail.rakuten_hasoucoment1, cmnModule.TypeS.Str)
         End If
         If buydetail.rakuten_hasoucoment2 = Nothing Then
             addatas(57) = ""
             buydetail.rakuten_hasoucoment2 = ""
         Else
-            addatas(57) = cmnModule.BlankCheckValue(buydetail.rakuten_hasoucoment2, cmnModule.TypeS.VarChar)
+            addatas(57) = cmnModule.BlankCheckValue(buydetail.rakuten_hasoucoment2, cmnModule.TypeS.Str)
         End If
         If buydetail.rakuten_hasoucoment3 = Nothing Then
             addatas(58) = ""
             buydetail.rakuten_hasoucoment3 = ""
         Else
-            addatas(58) = cmnModule.BlankCheckValue(buydetail.rakuten_hasoucoment3, cmnModule.TypeS.VarChar)
+            addatas(58) = cmnModule.BlankCheckValue(buydetail.rakuten_hasoucoment3, cmnModule.TypeS.Str)
         End If
         buydetail.Denno = buy.Denno
         buydetail.den_toroku_dt = buy.den_toroku_dt
@@ -1244,7 +1244,7 @@ Public Class Cls_Tyumon
             ' yotei_dt is later than the new request; or the stored yotei_dt is NULL. Otherwise
             ' the stored yotei_dt stays.
             ls_sql = ls_sql & ",  yotei_dt = case when yotei_dt = haitatsu_kibo_dt then " & SqlText(addatas(59)) & " " & vbCrLf
-            If cmnModule.BlankCheckValue(addatas(34), cmnModule.TypeS.VarChar) <> "" Then
+            If cmnModule.BlankCheckValue(addatas(34), cmnModule.TypeS.Str) <> "" Then
                 ls_sql = ls_sql & " when " & SqlText(addatas(34)) & " <> " & SqlText(addatas(59)) & " then " & SqlText(addatas(59)) & " " & vbCrLf
                 ls_sql = ls_sql & " when yotei_dt > " & SqlText(addatas(34)) & " then " & SqlText(addatas(59)) & " " & vbCrLf
             End If
@@ -1539,79 +1539,79 @@ Public Class Cls_Tyumon
             buno(1) = ""
             buy.Customer_name = ""
         Else
-            buno(1) = cmnModule.BlankCheckValue(buy.Customer_name, cmnModule.TypeS.VarChar)
+            buno(1) = cmnModule.BlankCheckValue(buy.Customer_name, cmnModule.TypeS.Str)
         End If
         If buy.Customer_kana = Nothing Then
             buno(2) = ""
             buy.Customer_kana = ""
         Else
-            buno(2) = cmnModule.BlankCheckValue(buy.Customer_kana, cmnModule.TypeS.VarChar)
+            buno(2) = cmnModule.BlankCheckValue(buy.Customer_kana, cmnModule.TypeS.Str)
         End If
         If buy.Customer_zip = Nothing Then
             buno(3) = ""
             buy.Customer_zip = ""
         Else
-            buno(3) = cmnModule.BlankCheckValue(buy.Customer_zip, cmnModule.TypeS.VarChar).ToString.Replace("-", "")
+            buno(3) = cmnModule.BlankCheckValue(buy.Customer_zip, cmnModule.TypeS.Str).ToString.Replace("-", "")
         End If
         If buy.Customer_add1 = Nothing Then
             buno(4) = ""
             buy.Customer_add1 = ""
         Else
-            buno(4) = cmnModule.BlankCheckValue(buy.Customer_add1, cmnModule.TypeS.VarChar)
+            buno(4) = cmnModule.BlankCheckValue(buy.Customer_add1, cmnModule.TypeS.Str)
         End If
         If buy.Customer_add2 = Nothing Then
             buno(5) = ""
             buy.Customer_add2 = ""
         Else
-            buno(5) = cmnModule.BlankCheckValue(buy.Customer_add2, cmnModule.TypeS.VarChar)
+            buno(5) = cmnModule.BlankCheckValue(buy.Customer_add2, cmnModule.TypeS.Str)
         End If
         If buy.Customer_add3 = Nothing Then
             buno(6) = ""
             buy.Customer_add3 = ""
         Else
-            buno(6) = cmnModule.BlankCheckValue(buy.Customer_add3, cmnModule.TypeS.VarChar)
+            buno(6) = cmnModule.BlankCheckValue(buy.Customer_add3, cmnModule.TypeS.Str)
         End If
         If buy.Customer_tel = Nothing Then
             buno(7) = ""
             buy.Customer_tel = ""
         Else
-            buno(7) = cmnModule.BlankCheckValue(buy.Customer_tel, cmnModule.TypeS.VarChar)
+            buno(7) = cmnModule.BlankCheckValue(buy.Customer_tel, cmnModule.TypeS.Str)
         End If
         If buy.Customer_fax = Nothing Then
             buno(8) = ""
             buy.Customer_fax = ""
         Else
-            buno(8) = cmnModule.BlankCheckValue(buy.Customer_fax, cmnModule.TypeS.VarChar)
+            buno(8) = cmnModule.BlankCheckValue(buy.Customer_fax, cmnModule.TypeS.Str)
         End If
         If buy.Customer_keitai = Nothing Then
             buno(9) = ""
             buy.Customer_keitai = ""
         Else
-            buno(9) = cmnModule.BlankCheckValue(buy.Customer_keitai, cmnModule.TypeS.VarChar)
+            buno(9) = cmnModule.BlankCheckValue(buy.Customer_keitai, cmnModule.TypeS.Str)
         End If
         If buy.Customer_email = Nothing Then
             buno(10) = ""
             buy.Customer_email = ""
         Else
-            buno(10) = cmnModule.BlankCheckValue(buy.Customer_email, cmnModule.TypeS.VarChar)
+            buno(10) = cmnModule.BlankCheckValue(buy.Customer_email, cmnModule.TypeS.Str)
         End If
         If buy.Customer_nyukin = Nothing Then
             buno(11) = Nothing
             buy.Customer_nyukin = Nothing
         Else
-            buno(11) = cmnModule.BlankCheckValue(buy.Customer_nyukin, cmnModule.TypeS.VarChar)
+            buno(11) = cmnModule.BlankCheckValue(buy.Customer_nyukin, cmnModule.TypeS.Str)
         End If
         If buy.Customer_hurikomi = Nothing Then
             buno(12) = ""
             buy.Customer_hurikomi = ""
         Else
-            buno(12) = cmnModule.BlankCheckValue(buy.Customer_hurikomi, cmnModule.TypeS.VarChar)
+            buno(12) = cmnModule.BlankCheckValue(buy.Customer_hurikomi, cmnModule.TypeS.Str)
         End If
         If buy.Customer_tyukai = Nothing Then
             buno(13) = ""
             buy.Customer_tyukai = ""
         Else
-            buno(13) = cmnModule.BlankCheckValue(buy.Customer_tyukai, cmnModule.TypeS.VarChar)
+            buno(13) = cmnModule.BlankCheckValue(buy.Customer_tyukai, cmnModule.TypeS.Str)
         End If
 
         buno(14) = Date.Now.ToString("yyyy/MM/dd HH:mm:ss")
@@ -1636,7 +1636,7 @@ Public Class Cls_Tyumon
             buno(16) = ""
             buy.Customer_name2 = ""
         Else
-            buno(16) = cmnModule.BlankCheckValue(buy.Customer_name2, cmnModule.TypeS.VarChar)
+            buno(16) = cmnModule.BlankCheckValue(buy.Customer_name2, cmnModule.TypeS.Str)
         End If
         buno(17) = ""
         buno(18) = buy.seikyu_cd
@@ -1644,7 +1644,7 @@ Public Class Cls_Tyumon
             buno(19) = "001"
             buy.keisyo = "001"
         Else
-            buno(19) = cmnModule.BlankCheckValue(buy.keisyo, cmnModule.TypeS.VarChar)
+            buno(19) = cmnModule.BlankCheckValue(buy.keisyo, cmnModule.TypeS.Str)
         End If
         buno(20) = Nothing
         buno(21) = "0"
@@ -1652,31 +1652,31 @@ Public Class Cls_Tyumon
             buno(22) = "1"
             buy.entry_kbn = "1"
         Else
-            buno(22) = cmnModule.BlankCheckValue(buy.entry_kbn, cmnModule.TypeS.VarChar)
+            buno(22) = cmnModule.BlankCheckValue(buy.entry_kbn, cmnModule.TypeS.Str)
         End If
         If buy.biko = Nothing Then
             buno(23) = ""
         Else
-            buno(23) = cmnModule.BlankCheckValue(buy.biko, cmnModule.TypeS.VarChar)
+            buno(23) = cmnModule.BlankCheckValue(buy.biko, cmnModule.TypeS.Str)
         End If
         If buy.tyui_flg = Nothing Then
             ' An empty attention flag is stored as "0" here, whereas the insert stores "".
             buno(24) = "0"
         Else
-            buno(24) = cmnModule.BlankCheckValue(buy.tyui_flg, cmnModule.TypeS.VarChar)
+            buno(24) = cmnModule.BlankCheckValue(buy.tyui_flg, cmnModule.TypeS.Str)
         End If
         buno(25) = buy.seikyu_taisyo_flg
         If buy.Customer_tel2 = Nothing Then
             buno(26) = ""
             buy.Customer_tel2 = ""
         Else
-            buno(26) = cmnModule.BlankCheckValue(buy.Customer_tel2, cmnModule.TypeS.VarChar)
+            buno(26) = cmnModule.BlankCheckValue(buy.Customer_tel2, cmnModule.TypeS.Str)
         End If
         If buy.web_orderno = Nothing Then
             buno(27) = ""
             buy.web_orderno = ""
         Else
-            buno(27) = cmnModule.BlankCheckValue(buy.web_orderno, cmnModule.TypeS.VarChar)
+            buno(27) = cmnModule.BlankCheckValue(buy.web_orderno, cmnModule.TypeS.Str)
         End If
         ' The last three slots are the WHERE keys and must stay after the 28 SET values.
         buno(28) = buy.Denno.ToString
@@ -1731,7 +1731,7 @@ Public Class Cls_Tyumon
         End If
         Try
             ' A blank payment code goes to the database as NULL rather than as empty text.
-            If cmn.cmnModule.BlankCheckValue(nyukin_cd, cmnModule.TypeS.VarChar).ToString = "" Then
+            If cmn.cmnModule.BlankCheckValue(nyukin_cd, cmnModule.TypeS.Str).ToString = "" Then
                 nyukin_cd = Nothing
             End If
         Catch ex As Exception
@@ -1775,7 +1775,7 @@ Public Class Cls_Tyumon
             End If
             For Each RecObj As DataRow In ds.Tables(0).Rows() ' レコード数分繰り返し
 
-                If cmnModule.BlankCheckValue(RecObj.Item("kensu"), cmnModule.TypeS.BigInt) > 0 Then
+                If cmnModule.BlankCheckValue(RecObj.Item("kensu"), cmnModule.TypeS.Num) > 0 Then
                     nyukinF = True
                 End If
             Next
@@ -1990,8 +1990,8 @@ Public Class Cls_Tyumon
         If asyohin.SearchKeyNissu(abuydetail.Customer_add1, atotaljuryo, asoryogp, dentype, abuydetail.company_cd, con, tx) = True Then
             ' Both day counts are negated so that AddDays below counts backwards. With no master
             ' match both are 0, and the expected date equals the requested date.
-            acha_nissu = cmnModule.BlankCheckValue(asyohin.SyoyoNissu, cmnModule.TypeS.Int) * -1
-            agozen_nissu = cmnModule.BlankCheckValue(asyohin.GozenNissu, cmnModule.TypeS.Int) * -1
+            acha_nissu = cmnModule.BlankCheckValue(asyohin.SyoyoNissu, cmnModule.TypeS.Num) * -1
+            agozen_nissu = cmnModule.BlankCheckValue(asyohin.GozenNissu, cmnModule.TypeS.Num) * -1
         Else
             acha_nissu = 0
             agozen_nissu = 0
@@ -2047,7 +2047,7 @@ Public Class Cls_Tyumon
 
         For Each RecObj As DataRow In ds.Tables(0).Rows() ' レコード数分繰り返し
 
-            RtnRowno = cmnModule.BlankCheckValue(RecObj.Item("rowno"), cmnModule.TypeS.BigInt)
+            RtnRowno = cmnModule.BlankCheckValue(RecObj.Item("rowno"), cmnModule.TypeS.Num)
         Next
         Return RtnRowno
     End Function
@@ -2676,9 +2676,9 @@ Public Class Cls_Tyumon
                     ' 3600. A conversion error leaves the remaining amounts as loaded.
                     If clsoption.gs_syotankaCopy = False Then '再計算
                         Try
-                            b_data.Syohin_amount1 = cmnModule.BlankCheckValue(b_data.Syohin_su1, cmnModule.TypeS.Dec) * cmnModule.BlankCheckValue(b_data.Syohin_tanka1, cmnModule.TypeS.Dec)
-                            b_data.Syohin_amount2 = cmnModule.BlankCheckValue(b_data.Syohin_su2, cmnModule.TypeS.Dec) * cmnModule.BlankCheckValue(b_data.Syohin_tanka2, cmnModule.TypeS.Dec)
-                            b_data.Syohin_amount3 = cmnModule.BlankCheckValue(b_data.Syohin_su3, cmnModule.TypeS.Dec) * cmnModule.BlankCheckValue(b_data.Syohin_tanka3, cmnModule.TypeS.Dec)
+                            b_data.Syohin_amount1 = cmnModule.BlankCheckValue(b_data.Syohin_su1, cmnModule.TypeS.Num) * cmnModule.BlankCheckValue(b_data.Syohin_tanka1, cmnModule.TypeS.Num)
+                            b_data.Syohin_amount2 = cmnModule.BlankCheckValue(b_data.Syohin_su2, cmnModule.TypeS.Num) * cmnModule.BlankCheckValue(b_data.Syohin_tanka2, cmnModule.TypeS.Num)
+                            b_data.Syohin_amount3 = cmnModule.BlankCheckValue(b_data.Syohin_su3, cmnModule.TypeS.Num) * cmnModule.BlankCheckValue(b_data.Syohin_tanka3, cmnModule.TypeS.Num)
                         Catch ex As Exception
 
                         End Try

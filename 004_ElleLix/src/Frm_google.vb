@@ -79,10 +79,10 @@ Public Class Frm_google
                     ' the fields keep their current text.
                     If dr.HasRows Then
                         While dr.Read()
-                            txt_google_id.Text = BlankCheckValue(dr("google_id"), TypeS.Character)
-                            txt_google_pass.Text = BlankCheckValue(dr("google_pass"), TypeS.Character)
-                            txt_clientid.Text = BlankCheckValue(dr("clientid"), TypeS.Character)
-                            txt_secret.Text = BlankCheckValue(dr("clientsecret"), TypeS.Character)
+                            txt_google_id.Text = BlankCheckValue(dr("google_id"), TypeS.Str)
+                            txt_google_pass.Text = BlankCheckValue(dr("google_pass"), TypeS.Str)
+                            txt_clientid.Text = BlankCheckValue(dr("clientid"), TypeS.Str)
+                            txt_secret.Text = BlankCheckValue(dr("clientsecret"), TypeS.Str)
                         End While
                     End If
                 Finally

@@ -101,16 +101,16 @@ Partial Public Class uc_company
 
                                     'ヘッダー項目読込み
                                     is_comcd = gs_company
-                                    txt_company_name.Text = CStr(BlankCheckValue(dr("company_name"), TypeS.typeS))
-                                    txt_company_daihyo.Text = CStr(BlankCheckValue(dr("company_daihyo"), TypeS.typeS))
+                                    txt_company_name.Text = CStr(BlankCheckValue(dr("company_name"), TypeS.Str))
+                                    txt_company_daihyo.Text = CStr(BlankCheckValue(dr("company_daihyo"), TypeS.Str))
                                     ' Hyphens are removed, so "123-4567" is shown as "1234567".
-                                    txt_zip_code.Text = Replace(CStr(BlankCheckValue(dr("zip_code"), TypeS.typeS)), "-", "")
-                                    txt_address1.Text = CStr(BlankCheckValue(dr("address1"), TypeS.typeS))
-                                    txt_address2.Text = CStr(BlankCheckValue(dr("address2"), TypeS.typeS))
-                                    txt_tel_number.Text = CStr(BlankCheckValue(dr("tel_number"), TypeS.typeS))
-                                    txt_fax_number.Text = CStr(BlankCheckValue(dr("fax_number"), TypeS.typeS))
-                                    txt_compurl.Text = CStr(BlankCheckValue(dr("compurl"), TypeS.typeS))
-                                    txt_maplink.Text = CStr(BlankCheckValue(dr("maplink"), TypeS.typeS))
+                                    txt_zip_code.Text = Replace(CStr(BlankCheckValue(dr("zip_code"), TypeS.Str)), "-", "")
+                                    txt_address1.Text = CStr(BlankCheckValue(dr("address1"), TypeS.Str))
+                                    txt_address2.Text = CStr(BlankCheckValue(dr("address2"), TypeS.Str))
+                                    txt_tel_number.Text = CStr(BlankCheckValue(dr("tel_number"), TypeS.Str))
+                                    txt_fax_number.Text = CStr(BlankCheckValue(dr("fax_number"), TypeS.Str))
+                                    txt_compurl.Text = CStr(BlankCheckValue(dr("compurl"), TypeS.Str))
+                                    txt_maplink.Text = CStr(BlankCheckValue(dr("maplink"), TypeS.Str))
                                     ' Anything other than "1", including NULL, checks the first
                                     ' item. Only "1" checks the second.
                                     If dr("carton").ToString = Nothing Or dr("carton").ToString <> "1" Then
@@ -118,10 +118,10 @@ Partial Public Class uc_company
                                     Else
                                         gb_cart.Items(1).Checked = True
                                     End If
-                                    txt_compsyokai.Text = CStr(BlankCheckValue(dr("compsyokai"), TypeS.typeS))
-                                    txt_blogname.Text = CStr(BlankCheckValue(dr("blogname"), TypeS.typeS))
-                                    txt_compcatchcopy.Text = CStr(BlankCheckValue(dr("compcatchcopy"), TypeS.typeS))
-                                    txt_compprofile.Text = CStr(BlankCheckValue(dr("compprofile"), TypeS.typeS))
+                                    txt_compsyokai.Text = CStr(BlankCheckValue(dr("compsyokai"), TypeS.Str))
+                                    txt_blogname.Text = CStr(BlankCheckValue(dr("blogname"), TypeS.Str))
+                                    txt_compcatchcopy.Text = CStr(BlankCheckValue(dr("compcatchcopy"), TypeS.Str))
+                                    txt_compprofile.Text = CStr(BlankCheckValue(dr("compprofile"), TypeS.Str))
 
                                     'of file download
                                     Dim flnm As String = ""

@@ -179,15 +179,15 @@ Public Class uc_noubo_takuhai
             For Each dr As DataRow In ds.Tables(0).Rows
                 ' Keyed by nyukin_cd, so a duplicate code in Nyukin makes Add throw. These names
                 ' go into the entry descriptions.
-                listNyukin.Add(BlankCheckValue(dr.Item("nyukin_cd"), TypeS.TypeStr), BlankCheckValue(dr.Item("nyukin_name"), TypeS.TypeStr))
+                listNyukin.Add(BlankCheckValue(dr.Item("nyukin_cd"), TypeS.Str), BlankCheckValue(dr.Item("nyukin_name"), TypeS.Str))
 
                 fps_list.AddRows(i, 1)
                 ' A blank name leaves column 0 empty, but the code is still stored in the hidden
                 ' column 2.
-                If BlankCheckValue(dr.Item("nyukin_name"), TypeS.TypeStr) <> "" Then
-                    fps_list.Cells(i, 0).Value = BlankCheckValue(dr.Item("nyukin_name"), TypeS.TypeStr)
+                If BlankCheckValue(dr.Item("nyukin_name"), TypeS.Str) <> "" Then
+                    fps_list.Cells(i, 0).Value = BlankCheckValue(dr.Item("nyukin_name"), TypeS.Str)
                 End If
-                fps_list.Cells(i, 2).Value = BlankCheckValue(dr.Item("nyukin_cd"), TypeS.TypeStr)
+                fps_list.Cells(i, 2).Value = BlankCheckValue(dr.Item("nyukin_cd"), TypeS.Str)
 
                 i = i + 1
             Next
@@ -230,10 +230,10 @@ Public Class uc_noubo_takuhai
             fp_okurijo.ResumeLayout(False)
             For Each dr As DataRow In ds.Tables(0).Rows
                 fps_okurijo.AddRows(i, 1)
-                If BlankCheckValue(dr.Item("denname"), TypeS.TypeStr) <> "" Then
-                    fps_okurijo.Cells(i, 0).Value = BlankCheckValue(dr.Item("denname"), TypeS.TypeStr)
+                If BlankCheckValue(dr.Item("denname"), TypeS.Str) <> "" Then
+                    fps_okurijo.Cells(i, 0).Value = BlankCheckValue(dr.Item("denname"), TypeS.Str)
                 End If
-                fps_okurijo.Cells(i, 2).Value = BlankCheckValue(dr.Item("dentype"), TypeS.TypeStr)
+                fps_okurijo.Cells(i, 2).Value = BlankCheckValue(dr.Item("dentype"), TypeS.Str)
 
                 i = i + 1
             Next
@@ -314,9 +314,9 @@ Public Class uc_noubo_takuhai
                     If OleDbDr.HasRows Then
                         While OleDbDr.Read
                             ' tutyo rows with a blank name are not offered.
-                            If BlankCheckValue(OleDbDr.Item("tutyo_name"), TypeS.TypeStr) <> "" Then
-                                lst.Add(BlankCheckValue(OleDbDr.Item("kubun"), TypeS.TypeStr))
-                                lstView.Add(BlankCheckValue(OleDbDr.Item("tutyo_name"), TypeS.TypeStr))
+                            If BlankCheckValue(OleDbDr.Item("tutyo_name"), TypeS.Str) <> "" Then
+                                lst.Add(BlankCheckValue(OleDbDr.Item("kubun"), TypeS.Str))
+                                lstView.Add(BlankCheckValue(OleDbDr.Item("tutyo_name"), TypeS.Str))
                             End If
                         End While
                     End If
@@ -362,10 +362,10 @@ Public Class uc_noubo_takuhai
                 Using OleDbDr As OleDb.OleDbDataReader = .ExecuteReader()
                     If OleDbDr.HasRows Then
                         While OleDbDr.Read
-                            nendo = BlankCheckValue(OleDbDr.Item("Nendo"), TypeS.TypeStr)
+                            nendo = BlankCheckValue(OleDbDr.Item("Nendo"), TypeS.Str)
                             ' If Noen returns several rows, the last one wins. Zeiritu is a
                             ' percentage and is divided by 100 wherever tax is computed.
-                            taxrate = BlankCheckValue(OleDbDr.Item("Zeiritu"), TypeS.TypeDec)
+                            taxrate = BlankCheckValue(OleDbDr.Item("Zeiritu"), TypeS.Num)
                         End While
                     End If
 
@@ -587,7 +587,7 @@ Public Class uc_noubo_takuhai
                                 ' Every query from CreateSQLHanbai returns '110', so this holds
                                 ' for all of its rows.
                                 If dr0.Item("Kamoku_CD").ToString = "110" Then
-                                    nyukin = BlankCheckValue(dr0.Item("Nyukin"), TypeS.TypeDec)
+                                    nyukin = BlankCheckValue(dr0.Item("Nyukin"), TypeS.Num)
                                     kubun = ht(dr0.Item("nyukin_cd").ToString)
                                 End If
 
@@ -949,7 +949,7 @@ Public Class uc_noubo_takuhai
 
                                 End If
 
-                                nyukin = BlankCheckValue(dr0.Item("syukkin"), TypeS.TypeDec)
+                                nyukin = BlankCheckValue(dr0.Item("syukkin"), TypeS.Num)
                                 kubun = htdentype(dr0.Item("dentype").ToString)
 
                                 ' This is the same tax extraction, applied to the shipping fee

@@ -101,8 +101,8 @@ Public Class frm_azure
                         Using dataReader As SqlDataReader = command.ExecuteReader()
                             If dataReader.HasRows Then
                                 While dataReader.Read()
-                                    idc_dbsize = CDec(BlankCheckValue(dataReader("dbsize"), TypeS.D).ToString)
-                                    lbl_dbsize.Text = BlankCheckValue(dataReader("dbsize"), TypeS.S).ToString & "MB"
+                                    idc_dbsize = CDec(BlankCheckValue(dataReader("dbsize"), TypeS.Num).ToString)
+                                    lbl_dbsize.Text = BlankCheckValue(dataReader("dbsize"), TypeS.Str).ToString & "MB"
                                 End While
                             End If
                         End Using
@@ -132,7 +132,7 @@ Public Class frm_azure
                         Using dataReader As SqlDataReader = command.ExecuteReader()
                             If dataReader.HasRows Then
                                 While dataReader.Read()
-                                    lbl_nowPlan.Text = BlankCheckValue(dataReader("aedition"), TypeS.S).ToString & "　" & BlankCheckValue(dataReader("aservice"), TypeS.S).ToString
+                                    lbl_nowPlan.Text = BlankCheckValue(dataReader("aedition"), TypeS.Str).ToString & "　" & BlankCheckValue(dataReader("aservice"), TypeS.Str).ToString
                                 End While
                             End If
                         End Using

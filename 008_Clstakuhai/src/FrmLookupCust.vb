@@ -267,13 +267,13 @@ Public Class FrmLookupCust
                         dtm.AddRows(i, 1)
                         Dim ctl As New FarPoint.Win.Spread.CellType.ButtonCellType
                         ctl.ShadowSize = 3
-                        ctl.Text = BlankCheckValue(dr("Customer_name"), TypeS.Number)
+                        ctl.Text = BlankCheckValue(dr("Customer_name"), TypeS.Str)
 
 
                         fps_list.Cells(i, 0).CellType = ctl
 
-                        dtm.SetValue(i, 0, BlankCheckValue(dr("Customer_name"), TypeS.Number))
-                        wcode = BlankCheckValue(dr("Customer_zip"), TypeS.Number)
+                        dtm.SetValue(i, 0, BlankCheckValue(dr("Customer_name"), TypeS.Str))
+                        wcode = BlankCheckValue(dr("Customer_zip"), TypeS.Str)
                         ' e.g. "1234567" becomes "123-4567"; values of three characters or fewer
                         ' are shown unchanged.
                         If wcode.Length > 3 Then
@@ -285,13 +285,13 @@ Public Class FrmLookupCust
                         End If
 
                         '20130918
-                        dtm.SetValue(i, 2, BlankCheckValue(dr("Customer_add2"), TypeS.Number))
-                        dtm.SetValue(i, 3, BlankCheckValue(dr("Customer_tel"), TypeS.Number))
-                        dtm.SetValue(i, 4, BlankCheckValue(dr("Customer_name2"), TypeS.Number))
-                        dtm.SetValue(i, 5, BlankCheckValue(dr("Customer_kana"), TypeS.Number))
-                        dtm.SetValue(i, 6, BlankCheckValue(dr("Customer_add1"), TypeS.Number))
-                        dtm.SetValue(i, 7, BlankCheckValue(dr("Customer_add3"), TypeS.Number))
-                        dtm.SetValue(i, 8, BlankCheckValue(dr("Customer_fax"), TypeS.Number))
+                        dtm.SetValue(i, 2, BlankCheckValue(dr("Customer_add2"), TypeS.Str))
+                        dtm.SetValue(i, 3, BlankCheckValue(dr("Customer_tel"), TypeS.Str))
+                        dtm.SetValue(i, 4, BlankCheckValue(dr("Customer_name2"), TypeS.Str))
+                        dtm.SetValue(i, 5, BlankCheckValue(dr("Customer_kana"), TypeS.Str))
+                        dtm.SetValue(i, 6, BlankCheckValue(dr("Customer_add1"), TypeS.Str))
+                        dtm.SetValue(i, 7, BlankCheckValue(dr("Customer_add3"), TypeS.Str))
+                        dtm.SetValue(i, 8, BlankCheckValue(dr("Customer_fax"), TypeS.Str))
                         bcode = dr("Customer_id")
                         ' e.g. id 42 is shown as "000042"; longer ids are shown in full.
                         dtm.SetValue(i, 9, bcode.ToString("000000"))
@@ -318,7 +318,7 @@ Public Class FrmLookupCust
                         ' ue_select reads the id and name from hidden columns 13 and 14, not from
                         ' the visible cells.
                         dtm.SetValue(i, 13, bcode)
-                        dtm.SetValue(i, 14, BlankCheckValue(dr("Customer_name"), TypeS.Number))
+                        dtm.SetValue(i, 14, BlankCheckValue(dr("Customer_name"), TypeS.Str))
                         i = i + 1
                     Loop
                     fp_list.ResumeLayout(True)

@@ -165,17 +165,17 @@ Public Class Frm_syohin_upload
                         End If
 
                         rowModel.SetValue(row, 1, dtr("syohin_cd"))
-                        rowModel.SetValue(row, 2, BlankCheckValue(dtr("syohin_name"), TypeS.TypeString))
-                        rowModel.SetValue(row, 3, BlankCheckValue(dtr("hinsyu_name"), TypeS.TypeString))
-                        rowModel.SetValue(row, 4, BlankCheckValue(dtr("tanka"), TypeS.TypeNumber))
+                        rowModel.SetValue(row, 2, BlankCheckValue(dtr("syohin_name"), TypeS.Str))
+                        rowModel.SetValue(row, 3, BlankCheckValue(dtr("hinsyu_name"), TypeS.Str))
+                        rowModel.SetValue(row, 4, BlankCheckValue(dtr("tanka"), TypeS.Num))
                         ' Column 5 stays empty when there is no post id. ue_delete relies on this
                         ' to skip the web call.
                         If dtr("postid").ToString() <> Nothing Then
                             rowModel.SetValue(row, 5, dtr("postid"))
                         End If
                         rowModel.SetValue(row, 6, 0)
-                        rowModel.SetValue(row, 7, BlankCheckValue(dtr("kiji"), TypeS.TypeString))
-                        rowModel.SetValue(row, 8, BlankCheckValue(dtr("kiji_memo"), TypeS.TypeString))
+                        rowModel.SetValue(row, 7, BlankCheckValue(dtr("kiji"), TypeS.Str))
+                        rowModel.SetValue(row, 8, BlankCheckValue(dtr("kiji_memo"), TypeS.Str))
                         If dtr("web_soryo_id").ToString() <> Nothing Then
                             rowModel.SetValue(row, 9, dtr("web_soryo_id"))
                         End If
@@ -200,7 +200,7 @@ Public Class Frm_syohin_upload
                         Else
                             rowModel.SetValue(row, 13, 0)
                         End If
-                        rowModel.SetValue(row, 14, BlankCheckValue(dtr("kiji_memo_html"), TypeS.TypeString))
+                        rowModel.SetValue(row, 14, BlankCheckValue(dtr("kiji_memo_html"), TypeS.Str))
                         row = row + 1
                     Loop
                     fps_list.ActiveRowIndex = 0
@@ -392,7 +392,7 @@ Public Class Frm_syohin_upload
                         webid = Nothing
                     End If
                     row_id = fps_list.Cells(ll_Cntr, 1).Value.ToString
-                    Dim sorybi As String = BlankCheckValue(fps_list.Cells(ll_Cntr, 9).Value, TypeS.TypeString)
+                    Dim sorybi As String = BlankCheckValue(fps_list.Cells(ll_Cntr, 9).Value, TypeS.Str)
                     Dim jokyo As String = fps_list.Cells(ll_Cntr, 10).Value.ToString
                     Dim itio As String
                     If fps_list.Cells(ll_Cntr, 11).Value = True Then
@@ -976,8 +976,8 @@ Public Class Frm_syohin_upload
         Dim i As Integer = 0
         If objDs.Tables(0).Rows.Count > 0 Then
             For Each dr As DataRow In objDs.Tables(0).Rows()
-                ListBunCd.Add(BlankCheckValue(dr("hinsyu_cd"), TypeS.TypeString).ToString)
-                cbo_con.Items.Add(BlankCheckValue(dr("hinsyu_name"), TypeS.TypeString).ToString)
+                ListBunCd.Add(BlankCheckValue(dr("hinsyu_cd"), TypeS.Str).ToString)
+                cbo_con.Items.Add(BlankCheckValue(dr("hinsyu_name"), TypeS.Str).ToString)
             Next
         End If
         cbo_con.SelectedIndex = 0
@@ -1026,8 +1026,8 @@ Public Class Frm_syohin_upload
         Dim i As Integer = 0
         If objDs.Tables(0).Rows.Count > 0 Then
             For Each dr As DataRow In objDs.Tables(0).Rows()
-                strid.Add(BlankCheckValue(dr("web_soryo_id"), TypeS.TypeString).ToString)
-                strname.Add(BlankCheckValue(dr("web_soryo_name"), TypeS.TypeString).ToString)
+                strid.Add(BlankCheckValue(dr("web_soryo_id"), TypeS.Str).ToString)
+                strname.Add(BlankCheckValue(dr("web_soryo_name"), TypeS.Str).ToString)
             Next
         End If
         Dim celp As FarPoint.Win.Spread.CellType.ComboBoxCellType

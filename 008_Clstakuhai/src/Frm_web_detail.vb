@@ -217,17 +217,17 @@ Public Class Frm_web_detail
 
                                 ' Shipping, the cash-on-delivery fee and the grand total come from
                                 ' the header and are read once, from the first row.
-                                de_soryo = CDec(BlankCheckValue(dr("soryo"), Plugin.cmnModule.TypeS.typN))
-                                de_daihiki = CDec(BlankCheckValue(dr("daihiki"), Plugin.cmnModule.TypeS.typN))
-                                de_goukei = CDec(BlankCheckValue(dr("goukeiamount"), Plugin.cmnModule.TypeS.typN))
+                                de_soryo = CDec(BlankCheckValue(dr("soryo"), Plugin.cmnModule.TypeS.Num))
+                                de_daihiki = CDec(BlankCheckValue(dr("daihiki"), Plugin.cmnModule.TypeS.Num))
+                                de_goukei = CDec(BlankCheckValue(dr("goukeiamount"), Plugin.cmnModule.TypeS.Num))
                             End If
 
                             dm.AddRows(li_row, 1)
                             dm.SetValue(li_row, 0, dr("row"))
                             dm.SetValue(li_row, 1, BlankCheckValue(dr("syoname")))
                             '単価、数量、金額表示
-                            Dim de_tanka As Decimal = CDec(BlankCheckValue(dr("tanka"), Plugin.cmnModule.TypeS.typN))
-                            Dim de_suryo As Decimal = CDec(BlankCheckValue(dr("suryo"), Plugin.cmnModule.TypeS.typN))
+                            Dim de_tanka As Decimal = CDec(BlankCheckValue(dr("tanka"), Plugin.cmnModule.TypeS.Num))
+                            Dim de_suryo As Decimal = CDec(BlankCheckValue(dr("suryo"), Plugin.cmnModule.TypeS.Num))
                             ' Line amount is unit price times quantity, so 1,200 × 3 gives 3,600.
                             ' It is for display only, because the grand total row shows the stored
                             ' goukeiamount.

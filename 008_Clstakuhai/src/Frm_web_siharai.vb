@@ -53,10 +53,10 @@ Public Class Frm_web_siharai
 
                 For Each dr As DataRow In dt.Tables(0).Rows
                     Me.fps_list.AddRows(intRow, 1)
-                    fps_list.Cells(intRow, 0).Value = BlankCheckValue(dr("nyukin_cd"), TypeS.String)
+                    fps_list.Cells(intRow, 0).Value = BlankCheckValue(dr("nyukin_cd"), TypeS.Str)
                     ' Empty values leave the cell unset rather than holding "".
-                    If BlankCheckValue(dr("nyukin_name"), TypeS.String) <> "" Then fps_list.Cells(intRow, 1).Value = BlankCheckValue(dr("nyukin_name"), TypeS.String)
-                    If BlankCheckValue(dr("web_siharai"), TypeS.String) <> "" Then fps_list.Cells(intRow, 2).Value = BlankCheckValue(dr("web_siharai"), TypeS.String)
+                    If BlankCheckValue(dr("nyukin_name"), TypeS.Str) <> "" Then fps_list.Cells(intRow, 1).Value = BlankCheckValue(dr("nyukin_name"), TypeS.Str)
+                    If BlankCheckValue(dr("web_siharai"), TypeS.Str) <> "" Then fps_list.Cells(intRow, 2).Value = BlankCheckValue(dr("web_siharai"), TypeS.Str)
                     fps_list.Cells(intRow, 3).Value = 0
                     intRow += 1
                 Next

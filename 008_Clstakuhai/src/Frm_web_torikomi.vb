@@ -101,12 +101,12 @@ Public Class Frm_web_torikomi
 								.AddRows(rtn, 1)
 								.SetValue(rtn, 1, dr("orderno"))
 								.SetValue(rtn, 2, dr("orderdate"))
-								.SetValue(rtn, 3, Plugin.cmnModule.BlankCheckValue(dr("irainame"), Plugin.cmnModule.TypeS.String))
-								.SetValue(rtn, 4, Plugin.cmnModule.BlankCheckValue(dr("iraipref"), Plugin.cmnModule.TypeS.String))
-								.SetValue(rtn, 5, Plugin.cmnModule.BlankCheckValue(dr("todokename"), Plugin.cmnModule.TypeS.String))
-								.SetValue(rtn, 6, Plugin.cmnModule.BlankCheckValue(dr("todokepref"), Plugin.cmnModule.TypeS.String))
-								.SetValue(rtn, 7, Plugin.cmnModule.BlankCheckValue(dr("siharaihoho"), Plugin.cmnModule.TypeS.String))
-								.SetValue(rtn, 8, Plugin.cmnModule.BlankCheckValue(dr("hasouhoho"), Plugin.cmnModule.TypeS.String))
+								.SetValue(rtn, 3, Plugin.cmnModule.BlankCheckValue(dr("irainame"), Plugin.cmnModule.TypeS.Str))
+								.SetValue(rtn, 4, Plugin.cmnModule.BlankCheckValue(dr("iraipref"), Plugin.cmnModule.TypeS.Str))
+								.SetValue(rtn, 5, Plugin.cmnModule.BlankCheckValue(dr("todokename"), Plugin.cmnModule.TypeS.Str))
+								.SetValue(rtn, 6, Plugin.cmnModule.BlankCheckValue(dr("todokepref"), Plugin.cmnModule.TypeS.Str))
+								.SetValue(rtn, 7, Plugin.cmnModule.BlankCheckValue(dr("siharaihoho"), Plugin.cmnModule.TypeS.Str))
+								.SetValue(rtn, 8, Plugin.cmnModule.BlankCheckValue(dr("hasouhoho"), Plugin.cmnModule.TypeS.Str))
 								' Any flag value other than "1", including NULL, shows as not
 								' imported.
 								If dr("torikomi_flg").ToString = "1" Then

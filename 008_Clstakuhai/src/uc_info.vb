@@ -133,9 +133,9 @@ Public Class uc_info
                 ' お知らせ日付
                 model.SetValue(ifa_count, 2, dr("Mydate"))
                 ' お知らせタイトル
-                model.SetValue(ifa_count, 3, BlankCheckValue(dr("Kiji"), TypeS.HenF))
+                model.SetValue(ifa_count, 3, BlankCheckValue(dr("Kiji"), TypeS.Str))
                 ' お知らせ本文
-                model.SetValue(ifa_count, 4, BlankCheckValue(dr("Kiji_Memo"), TypeS.HenF))
+                model.SetValue(ifa_count, 4, BlankCheckValue(dr("Kiji_Memo"), TypeS.Str))
                 ' ID
                 model.SetValue(ifa_count, 5, dr("id"))
 
@@ -162,7 +162,7 @@ Public Class uc_info
 
                 ' Column 10 is hidden and holds the HTML body that is uploaded. Column 4 only
                 ' shows the plain text.
-                model.SetValue(ifa_count, 10, BlankCheckValue(dr("Kiji_Memo_html"), TypeS.HenF))
+                model.SetValue(ifa_count, 10, BlankCheckValue(dr("Kiji_Memo_html"), TypeS.Str))
 
             Next
 

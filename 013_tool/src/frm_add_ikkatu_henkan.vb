@@ -162,11 +162,11 @@ Public Class Frm_add_ikkatu_henkan
 
             For Each idr In ds.Tables(0).Rows()
 
-                ZipCode = CStr(BlankCheckValue(idr("Customer_zip"), TypeS.TypeString))
-                Add_st1 = CStr(BlankCheckValue(idr("Customer_add1"), TypeS.TypeString))
-                Add_st2 = CStr(BlankCheckValue(idr("Customer_add2"), TypeS.TypeString))
-                Add_st3 = CStr(BlankCheckValue(idr("Customer_add3"), TypeS.TypeString))
-                Tel_st = CStr(BlankCheckValue(idr("Customer_tel"), TypeS.TypeString))
+                ZipCode = CStr(BlankCheckValue(idr("Customer_zip"), TypeS.Str))
+                Add_st1 = CStr(BlankCheckValue(idr("Customer_add1"), TypeS.Str))
+                Add_st2 = CStr(BlankCheckValue(idr("Customer_add2"), TypeS.Str))
+                Add_st3 = CStr(BlankCheckValue(idr("Customer_add3"), TypeS.Str))
+                Tel_st = CStr(BlankCheckValue(idr("Customer_tel"), TypeS.Str))
 
 
                 Call SearchTelData(Tel_st)
@@ -192,7 +192,7 @@ Public Class Frm_add_ikkatu_henkan
                         ' Shown zero-padded to six digits, so 42 becomes "000042". The raw id in
                         ' hidden column 8 is the update key.
                         fps_list.Cells(i, 1).Value = CLng(idr("Customer_id")).ToString("000000")
-                        fps_list.Cells(i, 2).Value = BlankCheckValue(idr("Customer_name"), TypeS.TypeString)
+                        fps_list.Cells(i, 2).Value = BlankCheckValue(idr("Customer_name"), TypeS.Str)
                         fps_list.Cells(i, 3).Value = ZipCode
                         fps_list.Cells(i, 4).Value = Add_st1
                         fps_list.Cells(i, 5).Value = Add_st2
@@ -541,15 +541,15 @@ Public Class Frm_add_ikkatu_henkan
         If NowIndex > 0 Then
 
             m_TelDB.GetInfo2(PCount, strIndex, strZip, strAdd2, strAdd0, strTelNo, strBiko, strMAdd0, strMAdd1, strOAdd0, strOAdd1, strOAdd2)
-            TelData(0, 0) = CStr(BlankCheckValue(strZip, TypeS.TypeString))
-            TelData(1, 0) = CStr(BlankCheckValue(strAdd0, TypeS.TypeString))
-            TelData(2, 0) = CStr(BlankCheckValue(strTelNo, TypeS.TypeString))
-            TelData(3, 0) = CStr(BlankCheckValue(strBiko, TypeS.TypeString))
+            TelData(0, 0) = CStr(BlankCheckValue(strZip, TypeS.Str))
+            TelData(1, 0) = CStr(BlankCheckValue(strAdd0, TypeS.Str))
+            TelData(2, 0) = CStr(BlankCheckValue(strTelNo, TypeS.Str))
+            TelData(3, 0) = CStr(BlankCheckValue(strBiko, TypeS.Str))
             ' The two parts of these address fields are joined into one slot. TelData(6) feeds the
             ' name column of the dictionary row.
-            TelData(4, 0) = CStr(BlankCheckValue(strMAdd0 & strMAdd1, TypeS.TypeString))
-            TelData(5, 0) = CStr(BlankCheckValue(strOAdd0 & strOAdd1, TypeS.TypeString))
-            TelData(6, 0) = CStr(BlankCheckValue(strAdd2, TypeS.TypeString))
+            TelData(4, 0) = CStr(BlankCheckValue(strMAdd0 & strMAdd1, TypeS.Str))
+            TelData(5, 0) = CStr(BlankCheckValue(strOAdd0 & strOAdd1, TypeS.Str))
+            TelData(6, 0) = CStr(BlankCheckValue(strAdd2, TypeS.Str))
         Else
             TelData(0, 0) = ""
             TelData(1, 0) = ""

@@ -75,7 +75,7 @@ Public Class Form1
                 For Each dr As DataRow In ds_data.Rows
                     ' Rows without a prtno belong to no slip type and could never pass the filter,
                     ' so they are dropped on load.
-                    If cmn.cmnModule.BlankCheckValue(dr("prtno"), cmn.cmnModule.TypeS.TypeString).ToString = "" Then
+                    If cmn.cmnModule.BlankCheckValue(dr("prtno"), cmn.cmnModule.TypeS.Str).ToString = "" Then
                         del_rows.Add(i)
                     End If
                     i = i + 1
@@ -312,28 +312,28 @@ Public Class Form1
             For Each dr As DataRow In ds_data.Rows
                 ' A value of zero is saved as an empty string, so 0 and blank are stored alike:
                 ' "0" in x becomes "".
-                If cmn.cmnModule.BlankCheckValue(dr("x"), cmn.cmnModule.TypeS.TypeNumber) = 0 Then
+                If cmn.cmnModule.BlankCheckValue(dr("x"), cmn.cmnModule.TypeS.Num) = 0 Then
                     dr("x") = ""
                 End If
-                If cmn.cmnModule.BlankCheckValue(dr("x1"), cmn.cmnModule.TypeS.TypeNumber) = 0 Then
+                If cmn.cmnModule.BlankCheckValue(dr("x1"), cmn.cmnModule.TypeS.Num) = 0 Then
                     dr("x1") = ""
                 End If
-                If cmn.cmnModule.BlankCheckValue(dr("y"), cmn.cmnModule.TypeS.TypeNumber) = 0 Then
+                If cmn.cmnModule.BlankCheckValue(dr("y"), cmn.cmnModule.TypeS.Num) = 0 Then
                     dr("y") = ""
                 End If
-                If cmn.cmnModule.BlankCheckValue(dr("y1"), cmn.cmnModule.TypeS.TypeNumber) = 0 Then
+                If cmn.cmnModule.BlankCheckValue(dr("y1"), cmn.cmnModule.TypeS.Num) = 0 Then
                     dr("y1") = ""
                 End If
-                If cmn.cmnModule.BlankCheckValue(dr("wid"), cmn.cmnModule.TypeS.TypeNumber) = 0 Then
+                If cmn.cmnModule.BlankCheckValue(dr("wid"), cmn.cmnModule.TypeS.Num) = 0 Then
                     dr("wid") = ""
                 End If
-                If cmn.cmnModule.BlankCheckValue(dr("heig"), cmn.cmnModule.TypeS.TypeNumber) = 0 Then
+                If cmn.cmnModule.BlankCheckValue(dr("heig"), cmn.cmnModule.TypeS.Num) = 0 Then
                     dr("heig") = ""
                 End If
-                If cmn.cmnModule.BlankCheckValue(dr("mojisize"), cmn.cmnModule.TypeS.TypeNumber) = 0 Then
+                If cmn.cmnModule.BlankCheckValue(dr("mojisize"), cmn.cmnModule.TypeS.Num) = 0 Then
                     dr("mojisize") = ""
                 End If
-                dr("moji") = cmn.cmnModule.BlankCheckValue(dr("moji"), cmn.cmnModule.TypeS.TypeString)
+                dr("moji") = cmn.cmnModule.BlankCheckValue(dr("moji"), cmn.cmnModule.TypeS.Str)
 
             Next
 

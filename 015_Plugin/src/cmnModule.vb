@@ -3,19 +3,11 @@ Public Module cmnModule
 
     ' The kinds of BlankCheckValue as the side-menu parts write them: 0 gives "" when blank, 2 gives 0.
     Public Enum TypeS
-        [String] = 0
-        typeS = 0
-        TypeStr = 0
-        TypeString = 0
-        Character = 0
-        HenF = 0
-        Number = 0
-        typN = 2
-        TypeNumber = 2
-        TypeDec = 2
+        Str = 0
+        Num = 2
     End Enum
 
-    Public Function BlankCheckValue(ByVal value As Object, Optional ByVal kind As TypeS = TypeS.String) As Object
+    Public Function BlankCheckValue(ByVal value As Object, Optional ByVal kind As TypeS = TypeS.Str) As Object
         Return Global.cmn.cmnModule.BlankCheckValue(value, CType(kind, Global.cmn.cmnModule.TypeSKind))
     End Function
 

@@ -387,7 +387,7 @@ Public Class FrmLookupCust
 
                         dat.SetValue(li_cnt, 14, BlankCheckValue(dr("Customer_name")))
                         '優先色取得
-                        If BlankCheckValue(dr("colorcd"), cmnModule.TypeS.toStg) <> "" Then
+                        If BlankCheckValue(dr("colorcd"), cmnModule.TypeS.Str) <> "" Then
                             Dim sColor As String = ""
                             sColor = dr("colorcd").ToString
                             Try

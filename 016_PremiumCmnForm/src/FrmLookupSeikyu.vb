@@ -296,9 +296,9 @@ Public Class FrmLookupSeikyu
                         ' shows only as button text, which is why column 14 keeps a plain copy.
                         Dim sb_type As CellType.ButtonCellType = New CellType.ButtonCellType()
                         sb_type.ShadowSize = 3
-                        sb_type.Text = CStr(BlankCheckValue(rd_rn.Item("Customer_name"), cmn.cmnModule.TypeS.TypeString))
+                        sb_type.Text = CStr(BlankCheckValue(rd_rn.Item("Customer_name"), cmn.cmnModule.TypeS.Str))
                         fps_list.Cells(i, 0).CellType = sb_type
-                        zip_str = CStr(BlankCheckValue(rd_rn.Item("Customer_zip"), cmn.cmnModule.TypeS.TypeString))
+                        zip_str = CStr(BlankCheckValue(rd_rn.Item("Customer_zip"), cmn.cmnModule.TypeS.Str))
 
                         ' A zip of "1234567" is shown as "123-4567". Three characters or fewer are
                         ' shown unchanged.
@@ -310,13 +310,13 @@ Public Class FrmLookupSeikyu
 
                         ' Column 6 (県) shows add1, column 2 (住所1) shows add2, and column 7 (住所2)
                         ' shows add3.
-                        model.SetValue(i, 2, BlankCheckValue(rd_rn.Item("Customer_add2"), cmn.cmnModule.TypeS.TypeString))
-                        model.SetValue(i, 3, BlankCheckValue(rd_rn.Item("Customer_tel"), cmn.cmnModule.TypeS.TypeString))
-                        model.SetValue(i, 4, BlankCheckValue(rd_rn.Item("Customer_name2"), cmn.cmnModule.TypeS.TypeString))
-                        model.SetValue(i, 5, BlankCheckValue(rd_rn.Item("Customer_kana"), cmn.cmnModule.TypeS.TypeString))
-                        model.SetValue(i, 6, BlankCheckValue(rd_rn.Item("Customer_add1"), cmn.cmnModule.TypeS.TypeString))
-                        model.SetValue(i, 7, BlankCheckValue(rd_rn.Item("Customer_add3"), cmn.cmnModule.TypeS.TypeString))
-                        model.SetValue(i, 8, BlankCheckValue(rd_rn.Item("Customer_fax"), cmn.cmnModule.TypeS.TypeString))
+                        model.SetValue(i, 2, BlankCheckValue(rd_rn.Item("Customer_add2"), cmn.cmnModule.TypeS.Str))
+                        model.SetValue(i, 3, BlankCheckValue(rd_rn.Item("Customer_tel"), cmn.cmnModule.TypeS.Str))
+                        model.SetValue(i, 4, BlankCheckValue(rd_rn.Item("Customer_name2"), cmn.cmnModule.TypeS.Str))
+                        model.SetValue(i, 5, BlankCheckValue(rd_rn.Item("Customer_kana"), cmn.cmnModule.TypeS.Str))
+                        model.SetValue(i, 6, BlankCheckValue(rd_rn.Item("Customer_add1"), cmn.cmnModule.TypeS.Str))
+                        model.SetValue(i, 7, BlankCheckValue(rd_rn.Item("Customer_add3"), cmn.cmnModule.TypeS.Str))
+                        model.SetValue(i, 8, BlankCheckValue(rd_rn.Item("Customer_fax"), cmn.cmnModule.TypeS.Str))
 
                         test = CLng(rd_rn.Item("Customer_id"))
                         ' The padded value is for display only; 42 shows as "000042". The numeric
@@ -339,10 +339,10 @@ Public Class FrmLookupSeikyu
                         End If
 
                         model.SetValue(i, 13, test)
-                        model.SetValue(i, 14, BlankCheckValue(rd_rn.Item("Customer_name"), cmn.cmnModule.TypeS.TypeString))
+                        model.SetValue(i, 14, BlankCheckValue(rd_rn.Item("Customer_name"), cmn.cmnModule.TypeS.Str))
 
 
-                        If BlankCheckValue(rd_rn.Item("colorcd"), cmn.cmnModule.TypeS.TypeString) <> "" Then
+                        If BlankCheckValue(rd_rn.Item("colorcd"), cmn.cmnModule.TypeS.Str) <> "" Then
                             Dim bgHexColor As String = ""
                             ' colorcd is read as an HTML colour such as "#FF8080". A string that
                             ' cannot be parsed is ignored, and the row keeps its alternating

@@ -194,10 +194,10 @@ Public Class Frm_lookup_syohin
 
         ' A blank id becomes the text "null", so its subquery finds nothing and the price falls
         ' through to the next level.
-        If BlankCheckValue(is_seikyu, TypeS.入力チェックしない).ToString = "" Then
+        If BlankCheckValue(is_seikyu, TypeS.Str).ToString = "" Then
             is_seikyu = "null"
         End If
-        If BlankCheckValue(is_irai, TypeS.入力チェックしない).ToString = "" Then
+        If BlankCheckValue(is_irai, TypeS.Str).ToString = "" Then
             is_irai = "null"
         End If
         If is_custcd <> "" Then
@@ -253,7 +253,7 @@ Public Class Frm_lookup_syohin
                     ' Width is measured in Shift_JIS bytes, so a full-width character counts 2. A
                     ' 5-character code plus 20 full-width characters is 5 + 40 = 45 bytes, which
                     ' switches the row to the 8pt font.
-                    Dim strsize As Long = (Encoding.GetEncoding("Shift_JIS").GetByteCount(BlankCheckValue(tmpstr, TypeS.入力チェックしない)))
+                    Dim strsize As Long = (Encoding.GetEncoding("Shift_JIS").GetByteCount(BlankCheckValue(tmpstr, TypeS.Str)))
                     fp_list.SuspendLayout()
                     If strsize >= 45 Then
                         fps_list.Cells(row, 0).Font = New System.Drawing.Font("ＭＳ ゴシック", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
@@ -278,7 +278,7 @@ Public Class Frm_lookup_syohin
                 If dr("syodefdentype").ToString <> Nothing Then fps_list.Cells(row, 9).Value = dr("syodefdentype") Else fps_list.Cells(row, 9).Value = ""
                 If dr("syohin_biko_ex1").ToString <> Nothing Then fps_list.Cells(row, 10).Value = dr("syohin_biko_ex1") Else fps_list.Cells(row, 10).Value = ""
                 '文字色を取得し表示
-                If BlankCheckValue(dr("colorcd"), TypeS.入力チェックしない) <> "" Then
+                If BlankCheckValue(dr("colorcd"), TypeS.Str) <> "" Then
                     Dim colorstr As String = ""
                     colorstr = dr("colorcd").ToString
 
@@ -290,7 +290,7 @@ Public Class Frm_lookup_syohin
 
                 End If
                 '背景色を取得し表示
-                If BlankCheckValue(dr("bgcolorcd"), TypeS.入力チェックしない) <> "" Then
+                If BlankCheckValue(dr("bgcolorcd"), TypeS.Str) <> "" Then
                     Dim bgcolorstr As String = ""
                     bgcolorstr = dr("bgcolorcd").ToString
 

@@ -372,13 +372,13 @@ Public Class Frm_lookup_meisyo
             ' all-city loop each later city's matches appear above the earlier ones.
             fps_list.AddRows(Li_tnum, 1)
 
-            fps_list.Cells(Li_tnum, 1).Value = BlankCheckValue(ls_nam1, TypeS.s_String)
-            fps_list.Cells(Li_tnum, 2).Value = BlankCheckValue(ls_tel, TypeS.s_String)
-            fps_list.Cells(Li_tnum, 3).Value = BlankCheckValue(ls_zip, TypeS.s_String)
-            fps_list.Cells(Li_tnum, 4).Value = BlankCheckValue(ls_ken, TypeS.s_String)
-            fps_list.Cells(Li_tnum, 5).Value = BlankCheckValue(ls_city1, TypeS.s_String) + BlankCheckValue(ls_city2, TypeS.s_String)
-            fps_list.Cells(Li_tnum, 6).Value = BlankCheckValue(ls_town1, TypeS.s_String) + BlankCheckValue(ls_town2, TypeS.s_String)
-            fps_list.Cells(Li_tnum, 7).Value = BlankCheckValue(ls_nam2, TypeS.s_String)
+            fps_list.Cells(Li_tnum, 1).Value = BlankCheckValue(ls_nam1, TypeS.Str)
+            fps_list.Cells(Li_tnum, 2).Value = BlankCheckValue(ls_tel, TypeS.Str)
+            fps_list.Cells(Li_tnum, 3).Value = BlankCheckValue(ls_zip, TypeS.Str)
+            fps_list.Cells(Li_tnum, 4).Value = BlankCheckValue(ls_ken, TypeS.Str)
+            fps_list.Cells(Li_tnum, 5).Value = BlankCheckValue(ls_city1, TypeS.Str) + BlankCheckValue(ls_city2, TypeS.Str)
+            fps_list.Cells(Li_tnum, 6).Value = BlankCheckValue(ls_town1, TypeS.Str) + BlankCheckValue(ls_town2, TypeS.Str)
+            fps_list.Cells(Li_tnum, 7).Value = BlankCheckValue(ls_nam2, TypeS.Str)
             Li_tnum += 1
 
 
@@ -398,13 +398,13 @@ Public Class Frm_lookup_meisyo
 
             fps_list.AddRows(Li_tnum, 1)
 
-            fps_list.Cells(Li_tnum, 1).Value = BlankCheckValue(ls_nam1, TypeS.s_String)
-            fps_list.Cells(Li_tnum, 2).Value = BlankCheckValue(ls_tel, TypeS.s_String)
-            fps_list.Cells(Li_tnum, 3).Value = BlankCheckValue(ls_zip, TypeS.s_String)
-            fps_list.Cells(Li_tnum, 4).Value = BlankCheckValue(ls_ken, TypeS.s_String)
-            fps_list.Cells(Li_tnum, 5).Value = BlankCheckValue(ls_city1, TypeS.s_String) + BlankCheckValue(ls_city2, TypeS.s_String)
-            fps_list.Cells(Li_tnum, 6).Value = BlankCheckValue(ls_town1, TypeS.s_String) + BlankCheckValue(ls_town2, TypeS.s_String)
-            fps_list.Cells(Li_tnum, 7).Value = BlankCheckValue(ls_nam2, TypeS.s_String)
+            fps_list.Cells(Li_tnum, 1).Value = BlankCheckValue(ls_nam1, TypeS.Str)
+            fps_list.Cells(Li_tnum, 2).Value = BlankCheckValue(ls_tel, TypeS.Str)
+            fps_list.Cells(Li_tnum, 3).Value = BlankCheckValue(ls_zip, TypeS.Str)
+            fps_list.Cells(Li_tnum, 4).Value = BlankCheckValue(ls_ken, TypeS.Str)
+            fps_list.Cells(Li_tnum, 5).Value = BlankCheckValue(ls_city1, TypeS.Str) + BlankCheckValue(ls_city2, TypeS.Str)
+            fps_list.Cells(Li_tnum, 6).Value = BlankCheckValue(ls_town1, TypeS.Str) + BlankCheckValue(ls_town2, TypeS.Str)
+            fps_list.Cells(Li_tnum, 7).Value = BlankCheckValue(ls_nam2, TypeS.Str)
             Li_tnum += 1
 
 

@@ -158,7 +158,7 @@ Public Class frm_lookupzip
                     Dim model As FarPoint.Win.Spread.Model.DefaultSheetDataModel = CType(fp_list.ActiveSheet.Models.Data, FarPoint.Win.Spread.Model.DefaultSheetDataModel)
                     Do While dr.Read
                         model.AddRows(w_row, 1)
-                        Dim strzip As String = BlankCheckValue(dr("zip"), TypeS.String)
+                        Dim strzip As String = BlankCheckValue(dr("zip"), TypeS.Str)
                         If strzip <> "" Then
                             ' Shows a stored 7-digit code as 3+4, e.g. "1000001" becomes
                             ' "100-0001". ue_select strips the hyphen again before returning it.
@@ -166,10 +166,10 @@ Public Class frm_lookupzip
                         End If
 
                         model.SetValue(w_row, 1, strzip)                            '郵便番号
-                        model.SetValue(w_row, 2, BlankCheckValue(dr("ken"), TypeS.String))                          '県
-                        model.SetValue(w_row, 3, BlankCheckValue(dr("address1"), TypeS.String))                  '住所
-                        model.SetValue(w_row, 4, BlankCheckValue(dr("city"), TypeS.String))                       '市
-                        model.SetValue(w_row, 5, BlankCheckValue(dr("town"), TypeS.String))                       '町名
+                        model.SetValue(w_row, 2, BlankCheckValue(dr("ken"), TypeS.Str))                          '県
+                        model.SetValue(w_row, 3, BlankCheckValue(dr("address1"), TypeS.Str))                  '住所
+                        model.SetValue(w_row, 4, BlankCheckValue(dr("city"), TypeS.Str))                       '市
+                        model.SetValue(w_row, 5, BlankCheckValue(dr("town"), TypeS.Str))                       '町名
 
                         w_row += 1
                     Loop

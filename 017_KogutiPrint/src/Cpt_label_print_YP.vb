@@ -137,11 +137,11 @@ Public Class Cpt_label_print_YP
             '印刷開始
             Dim pstrTemp As String = ""
 
-            pstrTemp = BlankCheckValue(dr("sort_no"), TypeS.Type0)
+            pstrTemp = BlankCheckValue(dr("sort_no"), TypeS.Str)
             ' Fixed positions and size 32; no XML adjustment applies to this layout.
             list.stringCC(pstrTemp, x1 + 3.7, y1 + 0.6, 1.7, 1.5, 32)              '左上 sort
 
-            pstrTemp = BlankCheckValue(dr("print_kogutimaisu"), TypeS.Type0)
+            pstrTemp = BlankCheckValue(dr("print_kogutimaisu"), TypeS.Str)
             list.stringCC(pstrTemp, x1 + 5.3, y1 + 1.7, 1.7, 1.5, 32)              '右上 数量
 
 

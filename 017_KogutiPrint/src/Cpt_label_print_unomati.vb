@@ -102,20 +102,20 @@ Public Class Cpt_label_print_unomati
                 If fixds.Tables.Count > 0 Then
                     For Each r As DataRow In fixds.Tables(0).Rows
                         ' Only entries with prtno 446 apply to this layout.
-                        If BlankCheckValue(r("prtno"), TypeS.Type0).ToString = "446" Then
+                        If BlankCheckValue(r("prtno"), TypeS.Str).ToString = "446" Then
                             ' Each entry is stored by position, not by column name, so this column
                             ' order must not change.
                             Dim clcol(9) As String
-                            clcol(0) = BlankCheckValue(r("prtno"), TypeS.Type0).ToString         'prtno
-                            clcol(1) = BlankCheckValue(r("x"), TypeS.Type0).ToString        'x座標
-                            clcol(2) = BlankCheckValue(r("y"), TypeS.Type0).ToString        'y座標
-                            clcol(3) = BlankCheckValue(r("x1"), TypeS.Type0).ToString        'x１座標
-                            clcol(4) = BlankCheckValue(r("y1"), TypeS.Type0).ToString        'y１座標
-                            clcol(5) = BlankCheckValue(r("wid"), TypeS.Type0).ToString        '幅
-                            clcol(6) = BlankCheckValue(r("heig"), TypeS.Type0).ToString        '高さ
-                            clcol(7) = BlankCheckValue(r("syurui"), TypeS.Type0).ToString        '表示ｺﾝﾄﾛｰﾙ
-                            clcol(8) = BlankCheckValue(r("moji"), TypeS.Type0).ToString        '文字
-                            clcol(9) = BlankCheckValue(r("mojisize"), TypeS.Type0).ToString        '文字サイズ
+                            clcol(0) = BlankCheckValue(r("prtno"), TypeS.Str).ToString         'prtno
+                            clcol(1) = BlankCheckValue(r("x"), TypeS.Str).ToString        'x座標
+                            clcol(2) = BlankCheckValue(r("y"), TypeS.Str).ToString        'y座標
+                            clcol(3) = BlankCheckValue(r("x1"), TypeS.Str).ToString        'x１座標
+                            clcol(4) = BlankCheckValue(r("y1"), TypeS.Str).ToString        'y１座標
+                            clcol(5) = BlankCheckValue(r("wid"), TypeS.Str).ToString        '幅
+                            clcol(6) = BlankCheckValue(r("heig"), TypeS.Str).ToString        '高さ
+                            clcol(7) = BlankCheckValue(r("syurui"), TypeS.Str).ToString        '表示ｺﾝﾄﾛｰﾙ
+                            clcol(8) = BlankCheckValue(r("moji"), TypeS.Str).ToString        '文字
+                            clcol(9) = BlankCheckValue(r("mojisize"), TypeS.Str).ToString        '文字サイズ
                             fixprintdata.Add(clcol)
                         End If
                     Next
@@ -200,11 +200,11 @@ Public Class Cpt_label_print_unomati
             ' Placeholder rows skip the zip, names and phone numbers but still go through the
             ' address and quantity drawing below.
             If dr("irai_id") <> "9999999" Then
-                If BlankCheckValue(dr("niuke_zip"), TypeS.Type0) = "" Then
+                If BlankCheckValue(dr("niuke_zip"), TypeS.Str) = "" Then
                     pstrTemp = ""
                 Else
                     ' A zip of "1234567" prints as "〒123-4567".
-                    pstrTemp = "〒" & Mid(BlankCheckValue(dr("niuke_zip"), TypeS.Type0), 1, 3) & "-" & Mid(BlankCheckValue(dr("niuke_zip"), TypeS.Type0), 4)
+                    pstrTemp = "〒" & Mid(BlankCheckValue(dr("niuke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("niuke_zip"), TypeS.Str), 4)
                 End If
             End If
 
@@ -227,10 +227,10 @@ Public Class Cpt_label_print_unomati
             tempysize = 0
             tempmojisize = 0
             Tyosei(fixprintdata, "TADD", tempx, tempy, tempxsize, tempysize, tempmojisize)
-            pstrTemp = BlankCheckValue(dr("niuke_address1"), TypeS.Type0) + vbNewLine + BlankCheckValue((dr("niuke_address2") + vbNewLine + BlankCheckValue(dr("niuke_yagou"), TypeS.Type0)), TypeS.Type0)
+            pstrTemp = BlankCheckValue(dr("niuke_address1"), TypeS.Str) + vbNewLine + BlankCheckValue((dr("niuke_address2") + vbNewLine + BlankCheckValue(dr("niuke_yagou"), TypeS.Str)), TypeS.Str)
             list.stringLT(pstrTemp, x1 + tempx, y1 + 0.45 + tempy, tempmojisize, width + tempysize, 1.1 + tempxsize)
 
-            pstrTemp = BlankCheckValue(dr("niuke_name1"), TypeS.Type0) + " "
+            pstrTemp = BlankCheckValue(dr("niuke_name1"), TypeS.Str) + " "
             If dr("irai_id") <> "9999999" Then
                 tempx = 0
                 tempy = 0
@@ -248,16 +248,16 @@ Public Class Cpt_label_print_unomati
                 tempmojisize = 0
                 Tyosei(fixprintdata, "TTEL", tempx, tempy, tempxsize, tempysize, tempmojisize)
 
-                pstrTemp = BlankCheckValue(dr("niuke_tel"), TypeS.Type0)
+                pstrTemp = BlankCheckValue(dr("niuke_tel"), TypeS.Str)
                 ' The phone line sits 1.9 below the label top, under the name.
                 list.stringLT("TEL " + pstrTemp, x1 + tempx, y1 + 1.1 + 0.8 + tempy, tempmojisize, width + tempysize, 0.8 + tempxsize)
             End If
 
             'irai_name1
             pstrTemp = ""
-            pstrTemp = BlankCheckValue(dr("irai_name1"), TypeS.Type0) + " "
+            pstrTemp = BlankCheckValue(dr("irai_name1"), TypeS.Str) + " "
             ' Unknown or empty honorific codes fall back to 様, the same as 001.
-            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Type0)
+            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                 Case "001"
                     pstrTemp += "様"
                 Case "002"
@@ -282,7 +282,7 @@ Public Class Cpt_label_print_unomati
                 tempysize = 0
                 tempmojisize = 0
                 Tyosei(fixprintdata, "ITEL", tempx, tempy, tempxsize, tempysize, tempmojisize)
-                pstrTemp = BlankCheckValue(dr("irai_tel"), TypeS.Type0)
+                pstrTemp = BlankCheckValue(dr("irai_tel"), TypeS.Str)
                 list.stringLT("TEL " + pstrTemp, x1 + tempx, y1 + 3.3 + 0.8 + tempy, tempmojisize, width + tempysize, 0.5 + tempxsize)
             End If
 
@@ -293,7 +293,7 @@ Public Class Cpt_label_print_unomati
             ' The quantity uses a base character size of 15 and the INAME adjustment.
             tempmojisize = 15
             Tyosei(fixprintdata, "INAME", tempx, tempy, tempxsize, tempysize, tempmojisize)
-            pstrTemp = BlankCheckValue(dr("print_kogutimaisu"), TypeS.Type0)
+            pstrTemp = BlankCheckValue(dr("print_kogutimaisu"), TypeS.Str)
             list.stringLT(pstrTemp, x1 + 8.5 + tempx, y1 + 1 + tempy, tempmojisize, width + tempysize, 0.7 + tempxsize)
 
             lngcnt = lngcnt + 1

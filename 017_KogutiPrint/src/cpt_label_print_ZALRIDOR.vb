@@ -168,7 +168,7 @@ Public Class Cpt_label_print_ZALRIDOR
 
             Dim dspdata As String = ""
 
-            dspdata = BlankCheckValue(dr.Item("print_kogutimaisu"), TypeS.TypeS)
+            dspdata = BlankCheckValue(dr.Item("print_kogutimaisu"), TypeS.Str)
             dw.stringLT(dspdata, _
                         setleft + 5, _
                         settop + 0.7, _
@@ -176,7 +176,7 @@ Public Class Cpt_label_print_ZALRIDOR
                         width, _
                         0.7)
 
-            dspdata = BlankCheckValue(dr.Item("niuke_tel"), TypeS.TypeS)
+            dspdata = BlankCheckValue(dr.Item("niuke_tel"), TypeS.Str)
 
             dw.stringLC("TEL: " + dspdata, _
                         setleft + 2.8, _
@@ -188,15 +188,15 @@ Public Class Cpt_label_print_ZALRIDOR
             ' Blank rows get no postcode. An empty postcode prints as "   -    " so the address
             ' keeps its position.
             If dr.Item("irai_id") <> "9999999" Then
-                If BlankCheckValue(dr.Item("niuke_zip"), TypeS.TypeS) = "" Then
+                If BlankCheckValue(dr.Item("niuke_zip"), TypeS.Str) = "" Then
                     dspdata = "   -    "
                 Else
                     ' Splits after the third digit. For example, 1234567 prints as 123-4567.
-                    dspdata = Mid(BlankCheckValue(dr.Item("niuke_zip"), TypeS.TypeS), 1, 3) + "-" + Mid(BlankCheckValue(dr.Item("niuke_zip"), TypeS.TypeS), 4)
+                    dspdata = Mid(BlankCheckValue(dr.Item("niuke_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(dr.Item("niuke_zip"), TypeS.Str), 4)
                 End If
             End If
 
-            dspdata = dspdata + "  " + BlankCheckValue(dr.Item("niuke_address1"), TypeS.TypeS) + vbCrLf + BlankCheckValue(dr.Item("niuke_address2"), TypeS.TypeS)
+            dspdata = dspdata + "  " + BlankCheckValue(dr.Item("niuke_address1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr.Item("niuke_address2"), TypeS.Str)
 
             dw.stringLT(dspdata, _
                         setleft + 2.8, _
@@ -204,7 +204,7 @@ Public Class Cpt_label_print_ZALRIDOR
                         12, _
                         width, _
                         0.8)
-            dspdata = BlankCheckValue(dr.Item("niuke_yagou"), TypeS.TypeS)
+            dspdata = BlankCheckValue(dr.Item("niuke_yagou"), TypeS.Str)
             dw.stringLT(dspdata, _
                         setleft + 1.6, _
                         settop + 1.9 + 0.8, _
@@ -212,7 +212,7 @@ Public Class Cpt_label_print_ZALRIDOR
                         width, _
                         0.4)
 
-            dspdata = BlankCheckValue(dr.Item("niuke_name1"), TypeS.TypeS) + " "
+            dspdata = BlankCheckValue(dr.Item("niuke_name1"), TypeS.Str) + " "
             ' Names are skipped on blank rows so those positions stay empty.
             If dr.Item("irai_id") <> "9999999" Then
                 dw.stringLC(dspdata, _
@@ -225,13 +225,13 @@ Public Class Cpt_label_print_ZALRIDOR
 
             dspdata = ""
             If dr.Item("irai_id") <> "9999999" Then
-                If BlankCheckValue(dr.Item("irai_zip"), TypeS.TypeS) = "" Then
+                If BlankCheckValue(dr.Item("irai_zip"), TypeS.Str) = "" Then
                     dspdata = "   -    "
                 Else
-                    dspdata = Mid(BlankCheckValue(dr.Item("irai_zip"), TypeS.TypeS), 1, 3) + "-" + Mid(BlankCheckValue(dr.Item("irai_zip"), TypeS.TypeS), 4)
+                    dspdata = Mid(BlankCheckValue(dr.Item("irai_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(dr.Item("irai_zip"), TypeS.Str), 4)
                 End If
             End If
-            dspdata = dspdata + "  " + BlankCheckValue(dr.Item("irai_address1"), TypeS.TypeS) + vbCrLf + BlankCheckValue(dr.Item("irai_address2"), TypeS.TypeS)
+            dspdata = dspdata + "  " + BlankCheckValue(dr.Item("irai_address1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr.Item("irai_address2"), TypeS.Str)
 
             dw.stringLT(dspdata, _
                         setleft + 2.8, _
@@ -239,7 +239,7 @@ Public Class Cpt_label_print_ZALRIDOR
                         12, _
                         width, _
                         0.8)
-            dspdata = BlankCheckValue(dr.Item("irai_yagou"), TypeS.TypeS)
+            dspdata = BlankCheckValue(dr.Item("irai_yagou"), TypeS.Str)
             dw.stringLT(dspdata, _
                         setleft + 1.6, _
                         settop + 4.1 + 0.8, _
@@ -250,8 +250,8 @@ Public Class Cpt_label_print_ZALRIDOR
 
             ' The trailing space separates the name from the honorific. The recipient name above
             ' gets no honorific.
-            dspdata = BlankCheckValue(dr.Item("irai_name1"), TypeS.TypeS) + " "
-            Select Case BlankCheckValue(dr.Item("irai_keisyo"), TypeS.TypeS)
+            dspdata = BlankCheckValue(dr.Item("irai_name1"), TypeS.Str) + " "
+            Select Case BlankCheckValue(dr.Item("irai_keisyo"), TypeS.Str)
                 Case "001" '様
                     dspdata = dspdata + "様"
                 Case "002" '御中 

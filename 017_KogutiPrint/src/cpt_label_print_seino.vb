@@ -170,14 +170,14 @@ Public Class Cpt_label_print_seino
             ' Blank rows get no postcode. An empty postcode prints as "   -    " so the address
             ' keeps its position.
             If dr.Item("irai_id") <> "9999999" Then
-                If BlankCheckValue(dr.Item("niuke_zip"), TypeS.TypeS) = "" Then
+                If BlankCheckValue(dr.Item("niuke_zip"), TypeS.Str) = "" Then
                     dspdata = "   -    "
                 Else
                     ' Splits after the third digit. For example, 1234567 prints as 123-4567.
-                    dspdata = Mid(BlankCheckValue(dr.Item("niuke_zip"), TypeS.TypeS), 1, 3) + "-" + Mid(BlankCheckValue(dr.Item("niuke_zip"), TypeS.TypeS), 4)
+                    dspdata = Mid(BlankCheckValue(dr.Item("niuke_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(dr.Item("niuke_zip"), TypeS.Str), 4)
                 End If
             End If
-            dspdata = dspdata + "  " + BlankCheckValue(dr.Item("niuke_address1"), TypeS.TypeS) + vbCrLf + BlankCheckValue(dr.Item("niuke_address2"), TypeS.TypeS)
+            dspdata = dspdata + "  " + BlankCheckValue(dr.Item("niuke_address1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr.Item("niuke_address2"), TypeS.Str)
 
             dw.stringLT(dspdata, _
                         setleft, _
@@ -186,14 +186,14 @@ Public Class Cpt_label_print_seino
                         width, _
                         0.8)
 
-            dspdata = BlankCheckValue(dr.Item("niuke_yagou"), TypeS.TypeS)
+            dspdata = BlankCheckValue(dr.Item("niuke_yagou"), TypeS.Str)
             dw.stringLT(dspdata, _
                         setleft, _
                         settop + 0.8, _
                         12, _
                         width, _
                         0.4)
-            dspdata = BlankCheckValue(dr.Item("niuke_name1"), TypeS.TypeS) + " "
+            dspdata = BlankCheckValue(dr.Item("niuke_name1"), TypeS.Str) + " "
             ' Names are skipped on blank rows so those positions stay empty.
             If dr.Item("irai_id") <> "9999999" Then
 
@@ -206,7 +206,7 @@ Public Class Cpt_label_print_seino
             End If
 
             ' Unlike the other layout, the phone number prints without a "TEL: " prefix.
-            dspdata = BlankCheckValue(dr.Item("niuke_tel"), TypeS.TypeS)
+            dspdata = BlankCheckValue(dr.Item("niuke_tel"), TypeS.Str)
             dw.stringLC(dspdata, _
                         setleft + 1.3, _
                         settop + 0.7 + 0.4 + 0.8, _
@@ -217,7 +217,7 @@ Public Class Cpt_label_print_seino
 
             ' Year, month and day share one line at offsets 6.4, 7.3 and 8.4, so each part is
             ' printed separately.
-            dspdata = BlankCheckValue(dr.Item("ls_yy"), TypeS.TypeS)
+            dspdata = BlankCheckValue(dr.Item("ls_yy"), TypeS.Str)
             dw.stringLC(dspdata, _
                         setleft + 6.4, _
                         settop + 2.8, _
@@ -225,7 +225,7 @@ Public Class Cpt_label_print_seino
                         width, _
                         0.8)
 
-            dspdata = BlankCheckValue(dr.Item("ls_mm"), TypeS.TypeS)
+            dspdata = BlankCheckValue(dr.Item("ls_mm"), TypeS.Str)
             dw.stringLC(dspdata, _
                         setleft + 7.3, _
                         settop + 2.8, _
@@ -233,7 +233,7 @@ Public Class Cpt_label_print_seino
                         width, _
                         0.8)
 
-            dspdata = BlankCheckValue(dr.Item("ls_dd"), TypeS.TypeS)
+            dspdata = BlankCheckValue(dr.Item("ls_dd"), TypeS.Str)
             dw.stringLC(dspdata, _
                         setleft + 8.4, _
                         settop + 2.8, _
@@ -242,13 +242,13 @@ Public Class Cpt_label_print_seino
                         0.8)
             dspdata = ""
             If dr.Item("irai_id") <> "9999999" Then
-                If BlankCheckValue(dr.Item("irai_zip"), TypeS.TypeS) = "" Then
+                If BlankCheckValue(dr.Item("irai_zip"), TypeS.Str) = "" Then
                     dspdata = "   -    "
                 Else
-                    dspdata = Mid(BlankCheckValue(dr.Item("irai_zip"), TypeS.TypeS), 1, 3) + "-" + Mid(BlankCheckValue(dr.Item("irai_zip"), TypeS.TypeS), 4)
+                    dspdata = Mid(BlankCheckValue(dr.Item("irai_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(dr.Item("irai_zip"), TypeS.Str), 4)
                 End If
             End If
-            dspdata = dspdata + "  " + BlankCheckValue(dr.Item("irai_address1"), TypeS.TypeS) + vbCrLf + BlankCheckValue(dr.Item("irai_address2"), TypeS.TypeS)
+            dspdata = dspdata + "  " + BlankCheckValue(dr.Item("irai_address1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr.Item("irai_address2"), TypeS.Str)
 
             dw.stringLT(dspdata, _
                         setleft, _
@@ -256,7 +256,7 @@ Public Class Cpt_label_print_seino
                         12, _
                         width, _
                         0.8)
-            dspdata = BlankCheckValue(dr.Item("irai_yagou"), TypeS.TypeS)
+            dspdata = BlankCheckValue(dr.Item("irai_yagou"), TypeS.Str)
             dw.stringLT(dspdata, _
                         setleft, _
                         settop + 3.7 + 0.8, _
@@ -267,8 +267,8 @@ Public Class Cpt_label_print_seino
 
             ' The trailing space separates the name from the honorific. The recipient name above
             ' gets no honorific.
-            dspdata = BlankCheckValue(dr.Item("irai_name1"), TypeS.TypeS) + " "
-            Select Case BlankCheckValue(dr.Item("irai_keisyo"), TypeS.TypeS)
+            dspdata = BlankCheckValue(dr.Item("irai_name1"), TypeS.Str) + " "
+            Select Case BlankCheckValue(dr.Item("irai_keisyo"), TypeS.Str)
                 Case "001" '様
                     dspdata = dspdata + "様"
                 Case "002" '御中 
@@ -290,7 +290,7 @@ Public Class Cpt_label_print_seino
             End If
 
             ' The parcel count prints last, at the lower right of the label.
-            dspdata = BlankCheckValue(dr.Item("print_kogutimaisu"), TypeS.TypeS)
+            dspdata = BlankCheckValue(dr.Item("print_kogutimaisu"), TypeS.Str)
             dw.stringLT(dspdata, _
                         setleft + 7.5, _
                         settop + 4.0, _

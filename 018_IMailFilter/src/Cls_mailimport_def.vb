@@ -46,10 +46,10 @@ Public Class Cls_mailimport_def
             ' on the same instance. The Catch below then turns this into False.
             For Each row In Ds.Tables(0).Rows
                 Dim sayaArray(2) As String
-                sayaArray(0) = BlankCheckValue(row("kotei_flg"), TypeS.string_).ToString
-                sayaArray(1) = BlankCheckValue(row("kotei_val"), TypeS.string_).ToString
-                sayaArray(2) = BlankCheckValue(row("item_name"), TypeS.string_).ToString
-                HtMailDef.Add(BlankCheckValue(row("col_name"), TypeS.string_).ToString, sayaArray)
+                sayaArray(0) = BlankCheckValue(row("kotei_flg"), TypeS.Str).ToString
+                sayaArray(1) = BlankCheckValue(row("kotei_val"), TypeS.Str).ToString
+                sayaArray(2) = BlankCheckValue(row("item_name"), TypeS.Str).ToString
+                HtMailDef.Add(BlankCheckValue(row("col_name"), TypeS.Str).ToString, sayaArray)
             Next
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -68,9 +68,9 @@ Public Class Cls_mailimport_def
             item_name = ""
         Else
             sayaArray = HtMailDef(col_name)
-            kotei_flg = BlankCheckValue(sayaArray(0), TypeS.string_).ToString
-            kotei_val = BlankCheckValue(sayaArray(1), TypeS.string_).ToString
-            item_name = BlankCheckValue(sayaArray(2), TypeS.string_).ToString
+            kotei_flg = BlankCheckValue(sayaArray(0), TypeS.Str).ToString
+            kotei_val = BlankCheckValue(sayaArray(1), TypeS.Str).ToString
+            item_name = BlankCheckValue(sayaArray(2), TypeS.Str).ToString
         End If
     End Sub
 
@@ -133,17 +133,17 @@ Public Class Cls_mailimport_def
         Dim Reader As OleDb.OleDbDataReader
         Dim strsql As String
 
-        If BlankCheckValue(ag_name, TypeS.string_).ToString.Trim <> "" Then
+        If BlankCheckValue(ag_name, TypeS.Str).ToString.Trim <> "" Then
             ag_name = StrConv(ag_name, vbNarrow)
             ag_name = Replace(ag_name, " ", "")
         Else
-            ag_name = BlankCheckValue(ag_name, TypeS.string_).ToString.Trim
+            ag_name = BlankCheckValue(ag_name, TypeS.Str).ToString.Trim
         End If
-        If BlankCheckValue(ag_tel, TypeS.string_).ToString.Trim <> "" Then
+        If BlankCheckValue(ag_tel, TypeS.Str).ToString.Trim <> "" Then
             ag_tel = StrConv(ag_tel, vbNarrow)
             ag_tel = Replace(ag_tel, "-", "")
         Else
-            ag_tel = BlankCheckValue(ag_tel, TypeS.string_).ToString.Trim
+            ag_tel = BlankCheckValue(ag_tel, TypeS.Str).ToString.Trim
         End If
 
         ' The database side only folds spaces and hyphens; it does not narrow other characters. A
@@ -182,20 +182,20 @@ Public Class Cls_mailimport_def
                 custid = Reader.Item("customer_id")    'お客様ID
                 If Not sbuy Is Nothing Then
                     sbuy.Customer_id = custid            '依頼順ID
-                    sbuy.Customer_name = BlankCheckValue(Reader.Item("Customer_name"), TypeS.string_)   'お客様氏名
-                    sbuy.Customer_kana = BlankCheckValue(Reader.Item("Customer_kana"), TypeS.string_)   'お客様カナ
-                    sbuy.Customer_zip = BlankCheckValue(Reader.Item("Customer_zip"), TypeS.string_)   '郵便番号
-                    sbuy.Customer_add1 = BlankCheckValue(Reader.Item("Customer_add1"), TypeS.string_)   '住所　都道府県
-                    sbuy.Customer_add2 = BlankCheckValue(Reader.Item("Customer_add2"), TypeS.string_)   '住所　市区町村
-                    sbuy.Customer_add3 = BlankCheckValue(Reader.Item("Customer_add3"), TypeS.string_)   '住所　番地
-                    sbuy.Customer_tel = BlankCheckValue(Reader.Item("Customer_tel"), TypeS.string_)   '電話番号
-                    sbuy.Customer_fax = BlankCheckValue(Reader.Item("Customer_fax"), TypeS.string_)   'FAX番号
-                    sbuy.Customer_keitai = BlankCheckValue(Reader.Item("Customer_keitai"), TypeS.string_)   '携帯番号
-                    sbuy.Customer_email = BlankCheckValue(Reader.Item("Customer_email"), TypeS.string_)   'Eメール
-                    sbuy.Customer_nyukin = BlankCheckValue(Reader.Item("Customer_nyukin"), TypeS.string_)   '入金区分
-                    sbuy.Customer_hurikomi = BlankCheckValue(Reader.Item("Customer_hurikomi"), TypeS.string_)   '振込区分
-                    sbuy.Customer_tyukai = BlankCheckValue(Reader.Item("Customer_tyukai"), TypeS.string_)   '仲介区分
-                    sbuy.Customer_tel2 = BlankCheckValue(Reader.Item("Customer_tel2"), TypeS.string_)   '電話番号2
+                    sbuy.Customer_name = BlankCheckValue(Reader.Item("Customer_name"), TypeS.Str)   'お客様氏名
+                    sbuy.Customer_kana = BlankCheckValue(Reader.Item("Customer_kana"), TypeS.Str)   'お客様カナ
+                    sbuy.Customer_zip = BlankCheckValue(Reader.Item("Customer_zip"), TypeS.Str)   '郵便番号
+                    sbuy.Customer_add1 = BlankCheckValue(Reader.Item("Customer_add1"), TypeS.Str)   '住所　都道府県
+                    sbuy.Customer_add2 = BlankCheckValue(Reader.Item("Customer_add2"), TypeS.Str)   '住所　市区町村
+                    sbuy.Customer_add3 = BlankCheckValue(Reader.Item("Customer_add3"), TypeS.Str)   '住所　番地
+                    sbuy.Customer_tel = BlankCheckValue(Reader.Item("Customer_tel"), TypeS.Str)   '電話番号
+                    sbuy.Customer_fax = BlankCheckValue(Reader.Item("Customer_fax"), TypeS.Str)   'FAX番号
+                    sbuy.Customer_keitai = BlankCheckValue(Reader.Item("Customer_keitai"), TypeS.Str)   '携帯番号
+                    sbuy.Customer_email = BlankCheckValue(Reader.Item("Customer_email"), TypeS.Str)   'Eメール
+                    sbuy.Customer_nyukin = BlankCheckValue(Reader.Item("Customer_nyukin"), TypeS.Str)   '入金区分
+                    sbuy.Customer_hurikomi = BlankCheckValue(Reader.Item("Customer_hurikomi"), TypeS.Str)   '振込区分
+                    sbuy.Customer_tyukai = BlankCheckValue(Reader.Item("Customer_tyukai"), TypeS.Str)   '仲介区分
+                    sbuy.Customer_tel2 = BlankCheckValue(Reader.Item("Customer_tel2"), TypeS.Str)   '電話番号2
                     ' Only the exact code "001" gives Nyukin_Status "1". Every other value gives
                     ' "2".
                     If Reader.Item("Customer_nyukin") = "001" Then
@@ -203,24 +203,24 @@ Public Class Cls_mailimport_def
                     Else
                         sbuy.Nyukin_Status = "2"                                             'お客様後入金（振込入金)状態
                     End If
-                    sbuy.Customer_name2 = BlankCheckValue(Reader.Item("Customer_name2"), TypeS.string_)   'お客様敬称
-                    sbuy.keisyo = BlankCheckValue(Reader.Item("keisyo"), TypeS.string_)   '敬称コード
+                    sbuy.Customer_name2 = BlankCheckValue(Reader.Item("Customer_name2"), TypeS.Str)   'お客様敬称
+                    sbuy.keisyo = BlankCheckValue(Reader.Item("keisyo"), TypeS.Str)   '敬称コード
                 End If
                 If Not sbuydet Is Nothing Then
                     sbuydet.Customer_id = custid                '依頼主ID
-                    sbuydet.Customer_name = BlankCheckValue(Reader.Item("Customer_name"), TypeS.string_)  'お客様氏名
-                    sbuydet.Customer_kana = BlankCheckValue(Reader.Item("Customer_kana"), TypeS.string_)   'お客様カナ
-                    sbuydet.Customer_zip = BlankCheckValue(Reader.Item("Customer_zip"), TypeS.string_)   '郵便番号
-                    sbuydet.Customer_add1 = BlankCheckValue(Reader.Item("Customer_add1"), TypeS.string_)   '住所　都道府県
-                    sbuydet.Customer_add2 = BlankCheckValue(Reader.Item("Customer_add2"), TypeS.string_)   '住所　市区町村
-                    sbuydet.Customer_add3 = BlankCheckValue(Reader.Item("Customer_add3"), TypeS.string_)   '住所　番地
-                    sbuydet.Customer_tel = BlankCheckValue(Reader.Item("Customer_tel"), TypeS.string_)   '電話番号
-                    sbuydet.Customer_fax = BlankCheckValue(Reader.Item("Customer_fax"), TypeS.string_)   'FAX番号
-                    sbuydet.Customer_keitai = BlankCheckValue(Reader.Item("Customer_keitai"), TypeS.string_)   '携帯番号
-                    sbuydet.Customer_email = BlankCheckValue(Reader.Item("Customer_email"), TypeS.string_)   'Eメール
-                    sbuydet.Customer_tel2 = BlankCheckValue(Reader.Item("Customer_tel2"), TypeS.string_)   '電話番号2
-                    sbuydet.Customer_name2 = BlankCheckValue(Reader.Item("Customer_name2"), TypeS.string_)   'お客様敬称
-                    sbuydet.keisyo = BlankCheckValue(Reader.Item("keisyo"), TypeS.string_)   '敬称コード
+                    sbuydet.Customer_name = BlankCheckValue(Reader.Item("Customer_name"), TypeS.Str)  'お客様氏名
+                    sbuydet.Customer_kana = BlankCheckValue(Reader.Item("Customer_kana"), TypeS.Str)   'お客様カナ
+                    sbuydet.Customer_zip = BlankCheckValue(Reader.Item("Customer_zip"), TypeS.Str)   '郵便番号
+                    sbuydet.Customer_add1 = BlankCheckValue(Reader.Item("Customer_add1"), TypeS.Str)   '住所　都道府県
+                    sbuydet.Customer_add2 = BlankCheckValue(Reader.Item("Customer_add2"), TypeS.Str)   '住所　市区町村
+                    sbuydet.Customer_add3 = BlankCheckValue(Reader.Item("Customer_add3"), TypeS.Str)   '住所　番地
+                    sbuydet.Customer_tel = BlankCheckValue(Reader.Item("Customer_tel"), TypeS.Str)   '電話番号
+                    sbuydet.Customer_fax = BlankCheckValue(Reader.Item("Customer_fax"), TypeS.Str)   'FAX番号
+                    sbuydet.Customer_keitai = BlankCheckValue(Reader.Item("Customer_keitai"), TypeS.Str)   '携帯番号
+                    sbuydet.Customer_email = BlankCheckValue(Reader.Item("Customer_email"), TypeS.Str)   'Eメール
+                    sbuydet.Customer_tel2 = BlankCheckValue(Reader.Item("Customer_tel2"), TypeS.Str)   '電話番号2
+                    sbuydet.Customer_name2 = BlankCheckValue(Reader.Item("Customer_name2"), TypeS.Str)   'お客様敬称
+                    sbuydet.keisyo = BlankCheckValue(Reader.Item("keisyo"), TypeS.Str)   '敬称コード
                 End If
             Else
                 If Not sbuy Is Nothing Then sbuy.Customer_id = 0
@@ -303,24 +303,24 @@ Public Class Cls_mailimport_def
             If sbuy.Customer_name2.Length > 50 Then
                 errdata = errdata + "様方/会社名が50桁以上です。" & vbCrLf
             End If
-            If BlankCheckValue(sbuy.Customer_add1, TypeS.string_).ToString.Length > 50 Then
+            If BlankCheckValue(sbuy.Customer_add1, TypeS.Str).ToString.Length > 50 Then
                 errdata = errdata + "県が50桁以上です。" & vbCrLf
             End If
-            If BlankCheckValue(sbuy.Customer_add2, TypeS.string_).ToString.Length > 50 Then
+            If BlankCheckValue(sbuy.Customer_add2, TypeS.Str).ToString.Length > 50 Then
                 errdata = errdata + "住所1が50桁以上です。" & vbCrLf
             End If
-            If BlankCheckValue(sbuy.Customer_add3, TypeS.string_).ToString.Length > 50 Then
+            If BlankCheckValue(sbuy.Customer_add3, TypeS.Str).ToString.Length > 50 Then
                 errdata = errdata + "住所2が50桁以上です。" & vbCrLf
             End If
-            If BlankCheckValue(sbuy.Customer_tel, TypeS.string_).ToString.Length > 15 Then
+            If BlankCheckValue(sbuy.Customer_tel, TypeS.Str).ToString.Length > 15 Then
                 errdata = errdata + "TELが15桁以上です。" & vbCrLf
             End If
             ' Hyphens are ignored before counting. Example: "123-4567" counts as 7 and passes;
             ' "1234-5678" counts as 8 and fails.
-            If BlankCheckValue(sbuy.Customer_zip, TypeS.string_).ToString.Replace("-", "").Length > 7 Then
+            If BlankCheckValue(sbuy.Customer_zip, TypeS.Str).ToString.Replace("-", "").Length > 7 Then
                 errdata = errdata + "〒が7桁以上です。" & vbCrLf
             End If
-            If BlankCheckValue(sbuy.Customer_fax, TypeS.string_).ToString.Length > 15 Then
+            If BlankCheckValue(sbuy.Customer_fax, TypeS.Str).ToString.Length > 15 Then
                 errdata = errdata + "FAXが15桁以上です。" & vbCrLf
             End If
         End If
@@ -332,22 +332,22 @@ Public Class Cls_mailimport_def
             If sbuydetail.Customer_name2.Length > 50 Then
                 errdata = errdata + "様方/会社名が50桁以上です。" & vbCrLf
             End If
-            If BlankCheckValue(sbuydetail.Customer_add1, TypeS.string_).ToString.Length > 50 Then
+            If BlankCheckValue(sbuydetail.Customer_add1, TypeS.Str).ToString.Length > 50 Then
                 errdata = errdata + "県が50桁以上です。" & vbCrLf
             End If
-            If BlankCheckValue(sbuydetail.Customer_add2, TypeS.string_).ToString.Length > 50 Then
+            If BlankCheckValue(sbuydetail.Customer_add2, TypeS.Str).ToString.Length > 50 Then
                 errdata = errdata + "住所1が50桁以上です。" & vbCrLf
             End If
-            If BlankCheckValue(sbuydetail.Customer_add3, TypeS.string_).ToString.Length > 50 Then
+            If BlankCheckValue(sbuydetail.Customer_add3, TypeS.Str).ToString.Length > 50 Then
                 errdata = errdata + "住所2が50桁以上です。" & vbCrLf
             End If
-            If BlankCheckValue(sbuydetail.Customer_tel, TypeS.string_).ToString.Length > 15 Then
+            If BlankCheckValue(sbuydetail.Customer_tel, TypeS.Str).ToString.Length > 15 Then
                 errdata = errdata + "TELが15桁以上です。" & vbCrLf
             End If
-            If BlankCheckValue(sbuydetail.Customer_zip, TypeS.string_).ToString.Replace("-", "").Length > 7 Then
+            If BlankCheckValue(sbuydetail.Customer_zip, TypeS.Str).ToString.Replace("-", "").Length > 7 Then
                 errdata = errdata + "〒が7桁以上です。" & vbCrLf
             End If
-            If BlankCheckValue(sbuydetail.Customer_fax, TypeS.string_).ToString.Length > 15 Then
+            If BlankCheckValue(sbuydetail.Customer_fax, TypeS.Str).ToString.Length > 15 Then
                 errdata = errdata + "FAXが15桁以上です。" & vbCrLf
             End If
         End If
@@ -370,16 +370,16 @@ Public Class Cls_mailimport_def
         Dim custcd As Long
 
         If Not cust_ Is Nothing Then
-            cust.Cname = BlankCheckValue(cust_.Customer_name, TypeS.string_).ToString       'お客様名
-            cust.Cname2 = BlankCheckValue(cust_.Customer_name2, TypeS.string_).ToString     'お客様名２
-            cust.Cadd1 = BlankCheckValue(cust_.Customer_add1, TypeS.string_).ToString     'お客様住所１
-            cust.Cadd2 = BlankCheckValue(cust_.Customer_add2, TypeS.string_).ToString     'お客様住所２
-            cust.Cadd3 = BlankCheckValue(cust_.Customer_add3, TypeS.string_).ToString     'お客様住所３
-            cust.Ctel = BlankCheckValue(cust_.Customer_tel, TypeS.string_).ToString       'お客様ＴＥＬ
+            cust.Cname = BlankCheckValue(cust_.Customer_name, TypeS.Str).ToString       'お客様名
+            cust.Cname2 = BlankCheckValue(cust_.Customer_name2, TypeS.Str).ToString     'お客様名２
+            cust.Cadd1 = BlankCheckValue(cust_.Customer_add1, TypeS.Str).ToString     'お客様住所１
+            cust.Cadd2 = BlankCheckValue(cust_.Customer_add2, TypeS.Str).ToString     'お客様住所２
+            cust.Cadd3 = BlankCheckValue(cust_.Customer_add3, TypeS.Str).ToString     'お客様住所３
+            cust.Ctel = BlankCheckValue(cust_.Customer_tel, TypeS.Str).ToString       'お客様ＴＥＬ
             Try
                 ' Any failure while reading the postal code falls back to an empty code rather
                 ' than aborting the insert.
-                cust.Czip = BlankCheckValue(cust_.Customer_zip, TypeS.string_).ToString.Replace("-", "")
+                cust.Czip = BlankCheckValue(cust_.Customer_zip, TypeS.Str).ToString.Replace("-", "")
             Catch ex As Exception
                 cust.Czip = ""
             End Try
@@ -387,43 +387,43 @@ Public Class Cls_mailimport_def
                 ' The return value is not checked. If the lookup fails, the address fields keep
                 ' the values copied just above. The structure's address fields are then
                 ' overwritten with the split result, so the caller sees the stored form.
-                UpdateAdd(cust.Czip, BlankCheckValue(cust_.Customer_add1, TypeS.string_).ToString, BlankCheckValue(cust_.Customer_add2, TypeS.string_).ToString, cust.Cadd1, cust.Cadd2, cust.Cadd3, con, tx)
+                UpdateAdd(cust.Czip, BlankCheckValue(cust_.Customer_add1, TypeS.Str).ToString, BlankCheckValue(cust_.Customer_add2, TypeS.Str).ToString, cust.Cadd1, cust.Cadd2, cust.Cadd3, con, tx)
                 cust_.Customer_add1 = cust.Cadd1
                 cust_.Customer_add2 = cust.Cadd2
                 cust_.Customer_add3 = cust.Cadd3
             End If
-            cust.Cfax = BlankCheckValue(cust_.Customer_fax, TypeS.string_).ToString         'お客様FAX
-            cust.Ckeitai = BlankCheckValue(cust_.Customer_keitai, TypeS.string_).ToString   'お客様携帯番号
-            cust.Ckeisyo = BlankCheckValue(cust_.keisyo, TypeS.string_).ToString            'お客様敬称
-            cust.Ckana = BlankCheckValue(cust_.Customer_kana, TypeS.string_).ToString    'お客様名カナ
-            cust.Cemail = BlankCheckValue(cust_.Customer_email, TypeS.string_).ToString     'お客様メール
+            cust.Cfax = BlankCheckValue(cust_.Customer_fax, TypeS.Str).ToString         'お客様FAX
+            cust.Ckeitai = BlankCheckValue(cust_.Customer_keitai, TypeS.Str).ToString   'お客様携帯番号
+            cust.Ckeisyo = BlankCheckValue(cust_.keisyo, TypeS.Str).ToString            'お客様敬称
+            cust.Ckana = BlankCheckValue(cust_.Customer_kana, TypeS.Str).ToString    'お客様名カナ
+            cust.Cemail = BlankCheckValue(cust_.Customer_email, TypeS.Str).ToString     'お客様メール
             cust.Ctel2 = ""
             cust.Cmemo = ""
 
         End If
         If Not cust_detail Is Nothing Then
-            cust.Cname = BlankCheckValue(cust_detail.Customer_name, TypeS.string_).ToString       'お客様名
-            cust.Cname2 = BlankCheckValue(cust_detail.Customer_name2, TypeS.string_).ToString     'お客様名２
-            cust.Cadd1 = BlankCheckValue(cust_detail.Customer_add1, TypeS.string_).ToString     'お客様住所１
-            cust.Cadd2 = BlankCheckValue(cust_detail.Customer_add2, TypeS.string_).ToString     'お客様住所２
-            cust.Cadd3 = BlankCheckValue(cust_detail.Customer_add3, TypeS.string_).ToString     'お客様住所３
-            cust.Ctel = BlankCheckValue(cust_detail.Customer_tel, TypeS.string_).ToString       'お客様ＴＥＬ
+            cust.Cname = BlankCheckValue(cust_detail.Customer_name, TypeS.Str).ToString       'お客様名
+            cust.Cname2 = BlankCheckValue(cust_detail.Customer_name2, TypeS.Str).ToString     'お客様名２
+            cust.Cadd1 = BlankCheckValue(cust_detail.Customer_add1, TypeS.Str).ToString     'お客様住所１
+            cust.Cadd2 = BlankCheckValue(cust_detail.Customer_add2, TypeS.Str).ToString     'お客様住所２
+            cust.Cadd3 = BlankCheckValue(cust_detail.Customer_add3, TypeS.Str).ToString     'お客様住所３
+            cust.Ctel = BlankCheckValue(cust_detail.Customer_tel, TypeS.Str).ToString       'お客様ＴＥＬ
             Try
-                cust.Czip = BlankCheckValue(cust_detail.Customer_zip, TypeS.string_).ToString.Replace("-", "")
+                cust.Czip = BlankCheckValue(cust_detail.Customer_zip, TypeS.Str).ToString.Replace("-", "")
             Catch ex As Exception
                 cust.Czip = ""
             End Try
             If addupd_flg Then
-                UpdateAdd(cust.Czip, BlankCheckValue(cust_detail.Customer_add1, TypeS.string_).ToString, BlankCheckValue(cust_detail.Customer_add2, TypeS.string_).ToString, cust.Cadd1, cust.Cadd2, cust.Cadd3, con, tx)
+                UpdateAdd(cust.Czip, BlankCheckValue(cust_detail.Customer_add1, TypeS.Str).ToString, BlankCheckValue(cust_detail.Customer_add2, TypeS.Str).ToString, cust.Cadd1, cust.Cadd2, cust.Cadd3, con, tx)
                 cust_detail.Customer_add1 = cust.Cadd1
                 cust_detail.Customer_add2 = cust.Cadd2
                 cust_detail.Customer_add3 = cust.Cadd3
             End If
-            cust.Cfax = BlankCheckValue(cust_detail.Customer_fax, TypeS.string_).ToString         'お客様FAX
-            cust.Ckeitai = BlankCheckValue(cust_detail.Customer_keitai, TypeS.string_).ToString   'お客様携帯番号
-            cust.Ckeisyo = BlankCheckValue(cust_detail.keisyo, TypeS.string_).ToString            'お客様敬称
-            cust.Ckana = BlankCheckValue(cust_detail.Customer_kana, TypeS.string_).ToString    'お客様名カナ
-            cust.Cemail = BlankCheckValue(cust_detail.Customer_email, TypeS.string_).ToString     'お客様メール
+            cust.Cfax = BlankCheckValue(cust_detail.Customer_fax, TypeS.Str).ToString         'お客様FAX
+            cust.Ckeitai = BlankCheckValue(cust_detail.Customer_keitai, TypeS.Str).ToString   'お客様携帯番号
+            cust.Ckeisyo = BlankCheckValue(cust_detail.keisyo, TypeS.Str).ToString            'お客様敬称
+            cust.Ckana = BlankCheckValue(cust_detail.Customer_kana, TypeS.Str).ToString    'お客様名カナ
+            cust.Cemail = BlankCheckValue(cust_detail.Customer_email, TypeS.Str).ToString     'お客様メール
             cust.Cmemo = ""
             cust.Ctel2 = ""
         End If
@@ -643,21 +643,21 @@ Public Class Cls_mailimport_def
                 c_id = c_id & vbCrLf & "e-mail：" & cust.Cemail
             End If
             ' The old values must be logged above before these assignments replace them on cust.
-            cust.Cname = BlankCheckValue(sbuy.Customer_name, TypeS.string_).ToString
-            cust.Ckana = BlankCheckValue(sbuy.Customer_kana, TypeS.string_).ToString
-            cust.Cname2 = BlankCheckValue(sbuy.Customer_name2, TypeS.string_).ToString
-            cust.Cadd1 = BlankCheckValue(sbuy.Customer_add1, TypeS.string_).ToString
-            cust.Cadd2 = BlankCheckValue(sbuy.Customer_add2, TypeS.string_).ToString
-            cust.Cadd3 = BlankCheckValue(sbuy.Customer_add3, TypeS.string_).ToString
-            cust.Ctel = BlankCheckValue(sbuy.Customer_tel, TypeS.string_).ToString
+            cust.Cname = BlankCheckValue(sbuy.Customer_name, TypeS.Str).ToString
+            cust.Ckana = BlankCheckValue(sbuy.Customer_kana, TypeS.Str).ToString
+            cust.Cname2 = BlankCheckValue(sbuy.Customer_name2, TypeS.Str).ToString
+            cust.Cadd1 = BlankCheckValue(sbuy.Customer_add1, TypeS.Str).ToString
+            cust.Cadd2 = BlankCheckValue(sbuy.Customer_add2, TypeS.Str).ToString
+            cust.Cadd3 = BlankCheckValue(sbuy.Customer_add3, TypeS.Str).ToString
+            cust.Ctel = BlankCheckValue(sbuy.Customer_tel, TypeS.Str).ToString
             Try
-                cust.Czip = BlankCheckValue(sbuy.Customer_zip, TypeS.string_).ToString.Replace("-", "")
+                cust.Czip = BlankCheckValue(sbuy.Customer_zip, TypeS.Str).ToString.Replace("-", "")
             Catch ex As Exception
                 cust.Czip = ""
             End Try
-            cust.Cfax = BlankCheckValue(sbuy.Customer_fax, TypeS.string_).ToString
-            cust.Ckeitai = BlankCheckValue(sbuy.Customer_keitai, TypeS.string_).ToString
-            cust.Cemail = BlankCheckValue(sbuy.Customer_email, TypeS.string_).ToString
+            cust.Cfax = BlankCheckValue(sbuy.Customer_fax, TypeS.Str).ToString
+            cust.Ckeitai = BlankCheckValue(sbuy.Customer_keitai, TypeS.Str).ToString
+            cust.Cemail = BlankCheckValue(sbuy.Customer_email, TypeS.Str).ToString
             ' An update through sbuy marks the customer as a sender. An update through sbuydet
             ' (below) marks it as a recipient instead.
             cust.Csendflg = "1"
@@ -733,21 +733,21 @@ Public Class Cls_mailimport_def
             If sbuydet.Customer_email <> cust.Cemail Then
                 c_id = c_id & vbCrLf & "e-mail：" & cust.Cemail
             End If
-            cust.Cname = BlankCheckValue(sbuydet.Customer_name, TypeS.string_).ToString
-            cust.Ckana = BlankCheckValue(sbuydet.Customer_kana, TypeS.string_).ToString
-            cust.Cname2 = BlankCheckValue(sbuydet.Customer_name2, TypeS.string_).ToString
-            cust.Cadd1 = BlankCheckValue(sbuydet.Customer_add1, TypeS.string_).ToString
-            cust.Cadd2 = BlankCheckValue(sbuydet.Customer_add2, TypeS.string_).ToString
-            cust.Cadd3 = BlankCheckValue(sbuydet.Customer_add3, TypeS.string_).ToString
-            cust.Ctel = BlankCheckValue(sbuydet.Customer_tel, TypeS.string_).ToString
+            cust.Cname = BlankCheckValue(sbuydet.Customer_name, TypeS.Str).ToString
+            cust.Ckana = BlankCheckValue(sbuydet.Customer_kana, TypeS.Str).ToString
+            cust.Cname2 = BlankCheckValue(sbuydet.Customer_name2, TypeS.Str).ToString
+            cust.Cadd1 = BlankCheckValue(sbuydet.Customer_add1, TypeS.Str).ToString
+            cust.Cadd2 = BlankCheckValue(sbuydet.Customer_add2, TypeS.Str).ToString
+            cust.Cadd3 = BlankCheckValue(sbuydet.Customer_add3, TypeS.Str).ToString
+            cust.Ctel = BlankCheckValue(sbuydet.Customer_tel, TypeS.Str).ToString
             Try
-                cust.Czip = BlankCheckValue(sbuydet.Customer_zip, TypeS.string_).ToString.Replace("-", "")
+                cust.Czip = BlankCheckValue(sbuydet.Customer_zip, TypeS.Str).ToString.Replace("-", "")
             Catch ex As Exception
                 cust.Czip = ""
             End Try
-            cust.Cfax = BlankCheckValue(sbuydet.Customer_fax, TypeS.string_).ToString
-            cust.Ckeitai = BlankCheckValue(sbuydet.Customer_keitai, TypeS.string_).ToString
-            cust.Cemail = BlankCheckValue(sbuydet.Customer_email, TypeS.string_).ToString
+            cust.Cfax = BlankCheckValue(sbuydet.Customer_fax, TypeS.Str).ToString
+            cust.Ckeitai = BlankCheckValue(sbuydet.Customer_keitai, TypeS.Str).ToString
+            cust.Cemail = BlankCheckValue(sbuydet.Customer_email, TypeS.Str).ToString
             cust.Crecflg = "1"
             If cust.UpdateCustomer(custid, compcd, con, tx) = False Then
                 cust.Dispose()

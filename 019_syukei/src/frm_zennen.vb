@@ -588,10 +588,10 @@ Public Class frm_zennen
                 ' is the product code SyohinList(i). Items are cleared at the start of GetSyohin
                 ' but SyohinList is not, so the two stay aligned only while this runs once per
                 ' form.
-                SyohinList.Add(BlankCheckValue(dtr("syohin_cd"), TypeS.CType_Str))
+                SyohinList.Add(BlankCheckValue(dtr("syohin_cd"), TypeS.Str))
                 ' Search codes are padded to 5 characters so the colons line up. For example, 12
                 ' gives "12   :" followed by the name.
-                lb_syohin.Items.Add(BlankCheckValue(dtr("serchcd"), TypeS.CType_Str).ToString.PadRight(5) + ":" + BlankCheckValue(dtr("syohin_name"), TypeS.CType_Str))
+                lb_syohin.Items.Add(BlankCheckValue(dtr("serchcd"), TypeS.Str).ToString.PadRight(5) + ":" + BlankCheckValue(dtr("syohin_name"), TypeS.Str))
             Next dtr
             ' No product is selected at start, so a search does nothing until the user picks one
             ' or more.

@@ -168,9 +168,9 @@ Public Module mod_den
         Next
         ds.Dispose()
         ds = New DataSet
-        If cmnModule.BlankCheckValue(hin_bun1, TypeS.STR).ToString = "" Then hin_bun1 = ""
-        If cmnModule.BlankCheckValue(hin_bun2, TypeS.STR).ToString = "" Then hin_bun2 = ""
-        If cmnModule.BlankCheckValue(hin_bun3, TypeS.STR).ToString = "" Then hin_bun3 = ""
+        If cmnModule.BlankCheckValue(hin_bun1, TypeS.Str).ToString = "" Then hin_bun1 = ""
+        If cmnModule.BlankCheckValue(hin_bun2, TypeS.Str).ToString = "" Then hin_bun2 = ""
+        If cmnModule.BlankCheckValue(hin_bun3, TypeS.Str).ToString = "" Then hin_bun3 = ""
 
         sql = ""
         ds.Dispose()
@@ -298,7 +298,7 @@ Public Module mod_den
             Tesuryo = CLng("0")
         End Try
 
-        If cmnModule.BlankCheckValue(Tesuryo, TypeS.STR).ToString = "" Then
+        If cmnModule.BlankCheckValue(Tesuryo, TypeS.Str).ToString = "" Then
             Tesuryo = CLng("0")
         End If
 
@@ -443,7 +443,7 @@ Public Module mod_den
                     objDenPrint.keisyo = niuke.keisyo
 
                     objDenPrint.denban = syohin.denban
-                    objDenPrint.taxamount = cmnModule.BlankCheckValue(syohin.taxamount, TypeS.LNG)
+                    objDenPrint.taxamount = cmnModule.BlankCheckValue(syohin.taxamount, TypeS.Num)
                     objDenPrint.SeikyuDt = syohin.seikyudt
                     objDenPrint.siharaiKigen = syohin.siharai_kigen
                     objDenPrint.TuusinRan = syohin.tusinran_comment
@@ -451,7 +451,7 @@ Public Module mod_den
 
                 Case 210
                     objDenPrint.denban = syohin.denban
-                    objDenPrint.taxamount = cmnModule.BlankCheckValue(syohin.taxamount, TypeS.LNG)
+                    objDenPrint.taxamount = cmnModule.BlankCheckValue(syohin.taxamount, TypeS.Num)
                     objDenPrint.SeikyuDt = syohin.seikyudt
                     prn_rtn = objDenPrint.DenpyoPrint(dentype_no, Yutyou, Ypri, maisu.ToString, x, y, niuke.id, niuke.name1, niukezipbuf, niuke.address1, niuke.address2, niuke.yagou, niuke.tel, "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", syohin.tanka, "1", daihyoname, companyname, zip, address1 & address2, ComTel, previewflg)
 
@@ -638,19 +638,19 @@ Public Module mod_den
                         For intval = 1 To System.Convert.ToInt64(maisu)
 
                             Dim K_Denban As String = ""
-                            If cmnModule.BlankCheckValue(niuke.Denno, TypeS.STR).ToString = "" Then
+                            If cmnModule.BlankCheckValue(niuke.Denno, TypeS.Str).ToString = "" Then
                                 K_Denban = "0"
                             Else
                                 K_Denban = niuke.Denno
                             End If
                             Dim K_RowNo As String = ""
-                            If cmnModule.BlankCheckValue(niuke.row_no, TypeS.STR).ToString = "" Then
+                            If cmnModule.BlankCheckValue(niuke.row_no, TypeS.Str).ToString = "" Then
                                 K_RowNo = "0"
                             Else
                                 K_RowNo = niuke.row_no
                             End If
                             Dim K_Den_toroku_dt As String = ""
-                            If cmnModule.BlankCheckValue(niuke.den_toroku_dt, TypeS.STR).ToString = "" Then
+                            If cmnModule.BlankCheckValue(niuke.den_toroku_dt, TypeS.Str).ToString = "" Then
                                 K_Den_toroku_dt = "1900/01/01"
                             Else
                                 K_Den_toroku_dt = niuke.den_toroku_dt
@@ -815,19 +815,19 @@ Public Module mod_den
                             sollatecdentoiawase.Dispose()
 
                             Dim K_Denban As String = ""
-                            If cmnModule.BlankCheckValue(niuke.Denno, TypeS.STR).ToString = "" Then
+                            If cmnModule.BlankCheckValue(niuke.Denno, TypeS.Str).ToString = "" Then
                                 K_Denban = "0"
                             Else
                                 K_Denban = niuke.Denno
                             End If
                             Dim K_RowNo As String = ""
-                            If cmnModule.BlankCheckValue(niuke.row_no, TypeS.STR).ToString = "" Then
+                            If cmnModule.BlankCheckValue(niuke.row_no, TypeS.Str).ToString = "" Then
                                 K_RowNo = "0"
                             Else
                                 K_RowNo = niuke.row_no
                             End If
                             Dim K_Den_toroku_dt As String = ""
-                            If cmnModule.BlankCheckValue(niuke.den_toroku_dt, TypeS.STR).ToString = "" Then
+                            If cmnModule.BlankCheckValue(niuke.den_toroku_dt, TypeS.Str).ToString = "" Then
                                 K_Den_toroku_dt = "1900/01/01"
                             Else
                                 K_Den_toroku_dt = niuke.den_toroku_dt
@@ -974,19 +974,19 @@ Public Module mod_den
                         For intval = 1 To System.Convert.ToInt64(maisu)
 
                             Dim K_Denban As String = ""
-                            If cmnModule.BlankCheckValue(niuke.Denno, TypeS.STR).ToString = "" Then
+                            If cmnModule.BlankCheckValue(niuke.Denno, TypeS.Str).ToString = "" Then
                                 K_Denban = "0"
                             Else
                                 K_Denban = niuke.Denno
                             End If
                             Dim K_RowNo As String = ""
-                            If cmnModule.BlankCheckValue(niuke.row_no, TypeS.STR).ToString = "" Then
+                            If cmnModule.BlankCheckValue(niuke.row_no, TypeS.Str).ToString = "" Then
                                 K_RowNo = "0"
                             Else
                                 K_RowNo = niuke.row_no
                             End If
                             Dim K_Den_toroku_dt As String = ""
-                            If cmnModule.BlankCheckValue(niuke.den_toroku_dt, TypeS.STR).ToString = "" Then
+                            If cmnModule.BlankCheckValue(niuke.den_toroku_dt, TypeS.Str).ToString = "" Then
                                 K_Den_toroku_dt = "1900/01/01"
                             Else
                                 K_Den_toroku_dt = niuke.den_toroku_dt
@@ -1096,7 +1096,7 @@ Public Module mod_den
                     objDenPrint.kouza2 = ykname
 
                     objDenPrint.denban = syohin.denban
-                    objDenPrint.taxamount = cmnModule.BlankCheckValue(syohin.taxamount, TypeS.LNG)
+                    objDenPrint.taxamount = cmnModule.BlankCheckValue(syohin.taxamount, TypeS.Num)
                     objDenPrint.SeikyuDt = syohin.seikyudt
                     objDenPrint.siharaiKigen = syohin.siharai_kigen
                     objDenPrint.TuusinRan = syohin.tusinran_comment
@@ -1107,7 +1107,7 @@ Public Module mod_den
                     objDenPrint.kouza2 = ykname
 
                     objDenPrint.denban = syohin.denban
-                    objDenPrint.taxamount = cmnModule.BlankCheckValue(syohin.taxamount, TypeS.LNG)
+                    objDenPrint.taxamount = cmnModule.BlankCheckValue(syohin.taxamount, TypeS.Num)
                     objDenPrint.SeikyuDt = syohin.seikyudt
                     prn_rtn = objDenPrint.DenpyoPrint(dentype_no, Yutyou, Ypri, maisu.ToString, x, y, niuke.id, niuke.name1, niukezipbuf, niuke.address1, niuke.address2, niuke.yagou, niuke.tel, "", yutyo, "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", syohin.tanka, "1", daihyoname, companyname, zip, address1 & address2, ComTel, previewflg)
 

@@ -111,21 +111,21 @@ Public Class Frm_nayose
         For Each dr As DataRow In ds.Tables(0).Rows
             gvUnify.AddRows(wk_row, 1)
 
-            gvUnify.Cells(wk_row, 1).Value = cmn.cmnModule.BlankCheckValue(dr.Item("お客様名"), cmn.cmnModule.TypeS.StringType).ToString
-            gvUnify.Cells(wk_row, 2).Value = cmn.cmnModule.BlankCheckValue(dr.Item("お客様ｶﾅ"), cmn.cmnModule.TypeS.StringType).ToString
-            gvUnify.Cells(wk_row, 3).Value = cmn.cmnModule.BlankCheckValue(dr.Item("郵便番号"), cmn.cmnModule.TypeS.StringType).ToString
-            gvUnify.Cells(wk_row, 4).Value = cmn.cmnModule.BlankCheckValue(dr.Item("県"), cmn.cmnModule.TypeS.StringType).ToString
-            gvUnify.Cells(wk_row, 5).Value = cmn.cmnModule.BlankCheckValue(dr.Item("住所1"), cmn.cmnModule.TypeS.StringType).ToString
-            gvUnify.Cells(wk_row, 6).Value = cmn.cmnModule.BlankCheckValue(dr.Item("住所2"), cmn.cmnModule.TypeS.StringType).ToString
-            gvUnify.Cells(wk_row, 7).Value = cmn.cmnModule.BlankCheckValue(dr.Item("会社様方"), cmn.cmnModule.TypeS.StringType).ToString
-            gvUnify.Cells(wk_row, 8).Value = cmn.cmnModule.BlankCheckValue(dr.Item("電話番号"), cmn.cmnModule.TypeS.StringType).ToString
-            gvUnify.Cells(wk_row, 9).Value = cmn.cmnModule.BlankCheckValue(dr.Item("FAX番号"), cmn.cmnModule.TypeS.StringType).ToString
-            gvUnify.Cells(wk_row, 10).Value = cmn.cmnModule.BlankCheckValue(dr.Item("携帯番号"), cmn.cmnModule.TypeS.StringType).ToString
+            gvUnify.Cells(wk_row, 1).Value = cmn.cmnModule.BlankCheckValue(dr.Item("お客様名"), cmn.cmnModule.TypeS.Str).ToString
+            gvUnify.Cells(wk_row, 2).Value = cmn.cmnModule.BlankCheckValue(dr.Item("お客様ｶﾅ"), cmn.cmnModule.TypeS.Str).ToString
+            gvUnify.Cells(wk_row, 3).Value = cmn.cmnModule.BlankCheckValue(dr.Item("郵便番号"), cmn.cmnModule.TypeS.Str).ToString
+            gvUnify.Cells(wk_row, 4).Value = cmn.cmnModule.BlankCheckValue(dr.Item("県"), cmn.cmnModule.TypeS.Str).ToString
+            gvUnify.Cells(wk_row, 5).Value = cmn.cmnModule.BlankCheckValue(dr.Item("住所1"), cmn.cmnModule.TypeS.Str).ToString
+            gvUnify.Cells(wk_row, 6).Value = cmn.cmnModule.BlankCheckValue(dr.Item("住所2"), cmn.cmnModule.TypeS.Str).ToString
+            gvUnify.Cells(wk_row, 7).Value = cmn.cmnModule.BlankCheckValue(dr.Item("会社様方"), cmn.cmnModule.TypeS.Str).ToString
+            gvUnify.Cells(wk_row, 8).Value = cmn.cmnModule.BlankCheckValue(dr.Item("電話番号"), cmn.cmnModule.TypeS.Str).ToString
+            gvUnify.Cells(wk_row, 9).Value = cmn.cmnModule.BlankCheckValue(dr.Item("FAX番号"), cmn.cmnModule.TypeS.Str).ToString
+            gvUnify.Cells(wk_row, 10).Value = cmn.cmnModule.BlankCheckValue(dr.Item("携帯番号"), cmn.cmnModule.TypeS.Str).ToString
             ' This hidden column holds the joined address, so the combined-address filter can be
             ' rebuilt from the row.
-            gvUnify.Cells(wk_row, 11).Value = cmn.cmnModule.BlankCheckValue(dr.Item("県"), cmn.cmnModule.TypeS.StringType).ToString & cmn.cmnModule.BlankCheckValue(dr.Item("住所1"), cmn.cmnModule.TypeS.StringType).ToString & cmn.cmnModule.BlankCheckValue(dr.Item("住所2"), cmn.cmnModule.TypeS.StringType).ToString
-            gvUnify.Cells(wk_row, 12).Value = cmn.cmnModule.BlankCheckValue(dr.Item("代表番号"), cmn.cmnModule.TypeS.StringType).ToString
-            gvUnify.Cells(wk_row, 13).Value = cmn.cmnModule.BlankCheckValue(ClsGloval.gs_company, cmn.cmnModule.TypeS.StringType).ToString
+            gvUnify.Cells(wk_row, 11).Value = cmn.cmnModule.BlankCheckValue(dr.Item("県"), cmn.cmnModule.TypeS.Str).ToString & cmn.cmnModule.BlankCheckValue(dr.Item("住所1"), cmn.cmnModule.TypeS.Str).ToString & cmn.cmnModule.BlankCheckValue(dr.Item("住所2"), cmn.cmnModule.TypeS.Str).ToString
+            gvUnify.Cells(wk_row, 12).Value = cmn.cmnModule.BlankCheckValue(dr.Item("代表番号"), cmn.cmnModule.TypeS.Str).ToString
+            gvUnify.Cells(wk_row, 13).Value = cmn.cmnModule.BlankCheckValue(ClsGloval.gs_company, cmn.cmnModule.TypeS.Str).ToString
             wk_row += 1
         Next
         ds.Dispose()
@@ -152,7 +152,7 @@ Public Class Frm_nayose
                 ReDim Preserve wk_g2(wk_cur)
                 ' The group's values are taken from the clicked row, with quotes doubled, so the
                 ' detail form can select that group.
-                wk_g2(wk_cur) = aryField(pin_int) & "='" & Replace(cmn.cmnModule.BlankCheckValue(gvUnify.Cells(pin_row, pin_int + 1).Value, cmn.cmnModule.TypeS.StringType).ToString, "'", "''") & "'"
+                wk_g2(wk_cur) = aryField(pin_int) & "='" & Replace(cmn.cmnModule.BlankCheckValue(gvUnify.Cells(pin_row, pin_int + 1).Value, cmn.cmnModule.TypeS.Str).ToString, "'", "''") & "'"
             End If
         Next
 

@@ -312,7 +312,7 @@ Public Class frm_hassou
             Catch ex As Exception
                 lhassoudt = Nothing
             End Try
-            customer_name = BlankCheckValue(dr("customer_name"), cmnModule.TypeS.chr).ToString
+            customer_name = BlankCheckValue(dr("customer_name"), cmnModule.TypeS.Str).ToString
             sort_no = Convert.ToInt64(dr("sort_no"))
         Next
 

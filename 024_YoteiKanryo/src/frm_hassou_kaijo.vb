@@ -378,7 +378,7 @@ Public Class frm_hassou_kaijo
                 ldt_hasou = Nothing
             End Try
 
-            ls_customer_name = BlankCheckValue(dr_den("customer_name"), cmnModule.TypeS.[String]).ToString
+            ls_customer_name = BlankCheckValue(dr_den("customer_name"), cmnModule.TypeS.Str).ToString
             lr_sort = Convert.ToInt64(dr_den("sort_no"))
 
         Next

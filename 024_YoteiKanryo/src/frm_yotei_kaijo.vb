@@ -281,7 +281,7 @@ Public Class frm_yotei_kaijo
                 Catch e As Exception
                     yoteidt = Nothing
                 End Try
-                customer_name = cmn.cmnModule.BlankCheckValue(DR("customer_name"), cmn.cmnModule.TypeS.TypeString).ToString
+                customer_name = cmn.cmnModule.BlankCheckValue(DR("customer_name"), cmn.cmnModule.TypeS.Str).ToString
 
                 sort_no = Convert.ToInt64(DR("sort_no"))
 

@@ -115,7 +115,7 @@ Public Class Frm_kibobi
     BuyDetail.dentype = is_okurijo
     BuyDetail.denname = cbo_dentype.Text
 
-    BuyDetail.KogutiDentype = BlankCheckValue(is_koguti, TypeS.sString).ToString()
+    BuyDetail.KogutiDentype = BlankCheckValue(is_koguti, TypeS.Str).ToString()
 
     ' クール宅急便
     If dm_cool.Checked Then
@@ -139,7 +139,7 @@ Public Class Frm_kibobi
     txt_kibo_jikan.Text = BuyDetail.kibo_jikan
 
     ' 送り状種類
-    is_okurijo = BlankCheckValue(BuyDetail.dentype, TypeS.sString).ToString
+    is_okurijo = BlankCheckValue(BuyDetail.dentype, TypeS.Str).ToString
 
     If DentypeList.IndexOf(is_okurijo) < 0 Then
       cbo_dentype.SelectedIndex = 0
@@ -150,7 +150,7 @@ Public Class Frm_kibobi
     ' Must come after the selection above. Changing SelectedIndex raises
     ' cbo_dentype_SelectedIndexChanged, which overwrites is_koguti from the label-type master, so
     ' the saved value is restored here.
-    is_koguti = BlankCheckValue(BuyDetail.KogutiDentype, TypeS.sString).ToString()
+    is_koguti = BlankCheckValue(BuyDetail.KogutiDentype, TypeS.Str).ToString()
 
     ' クール宅急便
     If BuyDetail.coolsoryo = "1" Then
@@ -211,8 +211,8 @@ Public Class Frm_kibobi
     Dim fcnt As Integer = 0
     If ds.Tables(0).Rows.Count > 0 Then
       For Each dr As DataRow In ds.Tables(0).Rows
-        DentypeList.Add(BlankCheckValue(dr("dentype"), TypeS.sString).ToString())
-        cbo_dentype.Items.Add(BlankCheckValue(dr("denname"), TypeS.sString))
+        DentypeList.Add(BlankCheckValue(dr("dentype"), TypeS.Str).ToString())
+        cbo_dentype.Items.Add(BlankCheckValue(dr("denname"), TypeS.Str))
       Next
 
       ' An unknown default code selects the blank entry. When the index changes, the change
@@ -239,7 +239,7 @@ Public Class Frm_kibobi
     ' 送り状種別マスタから固定の小口名称取得
     Dim clsDen As Cls_dentype = New Cls_dentype
     clsDen.SearchKeyDenpyo(is_okurijo, ClsGloval.gs_company, Nothing, Nothing)
-    is_koguti = BlankCheckValue(clsDen.Koguti, TypeS.sString).ToString()
+    is_koguti = BlankCheckValue(clsDen.Koguti, TypeS.Str).ToString()
     clsDen.Dispose()
 
     ' 運賃マスタ再検索

@@ -244,8 +244,8 @@ Public Class Frm_printjoken
 
         PrintJoken.KogutiPrint = cbo_koguti_print.SelectedValue
 
-        BuyDetail.print_su = BlankCheckValue(txt_print_su.Text, TypeS.int_type)
-        BuyDetail.print_su_koguti = BlankCheckValue(txt_koguti_su.Text, TypeS.int_type)
+        BuyDetail.print_su = BlankCheckValue(txt_print_su.Text, TypeS.Num)
+        BuyDetail.print_su_koguti = BlankCheckValue(txt_koguti_su.Text, TypeS.Num)
     End Sub
 
     Private Sub SetData()
@@ -481,7 +481,7 @@ Public Class Frm_printjoken
         ' dentype is compared as text, not as a number, so these ranges match only three-digit
         ' codes. And binds tighter than Or, which gives two separate ranges.
         If BuyDetail.dentype >= "146" And BuyDetail.dentype <= "147" Or BuyDetail.dentype >= "158" And BuyDetail.dentype <= "168" Then
-            Dim strSu As Int64 = BlankCheckValue(txt_print_su.Text, TypeS.int_type).ToString
+            Dim strSu As Int64 = BlankCheckValue(txt_print_su.Text, TypeS.Num).ToString
             ' The carrier check receives the slip type together with its print count.
             yp.Add(BuyDetail.dentype, strSu)
             Dim kp As New DrataVio.Cls_sollatecdentoiawase
@@ -1089,8 +1089,8 @@ Public Class Frm_printjoken
                 ' The next number is the current maximum plus one, e.g. a max of 4 gives 5.
                 ' Convert.ToInt16 throws above 32767, and inside ue_update that exception rolls
                 ' the transaction back.
-                rowno = Convert.ToInt16(BlankCheckValue(dr.Item("rowno"), TypeS.int_type)) + 1
-                sortno = Convert.ToInt16(BlankCheckValue(dr.Item("sortno"), TypeS.int_type)) + 1
+                rowno = Convert.ToInt16(BlankCheckValue(dr.Item("rowno"), TypeS.Num)) + 1
+                sortno = Convert.ToInt16(BlankCheckValue(dr.Item("sortno"), TypeS.Num)) + 1
             Next
         End If
 
@@ -1141,7 +1141,7 @@ Public Class Frm_printjoken
             txt_print_su.Enabled = True
         End If
 
-        If BlankCheckValue(BuyDetail.KogutiDentype, TypeS.str_type) <> "" Then
+        If BlankCheckValue(BuyDetail.KogutiDentype, TypeS.Str) <> "" Then
             ' Small-parcel type "108" defaults to two copies and other types to one. Without a
             ' small-parcel type, the count is 0 and locked.
             If BuyDetail.KogutiDentype = "108" Then

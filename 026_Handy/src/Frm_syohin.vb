@@ -100,7 +100,7 @@ Public Class Frm_syohin
     ''' Product 1 is required, and the cash-on-delivery limits must hold before moving on.
     ''' </summary>
     Private Function ue_preupdate() As Boolean
-        If (BlankCheckValue(fps_list.Cells(0, 2).Value, TypeS.ForH) = "") Then
+        If (BlankCheckValue(fps_list.Cells(0, 2).Value, TypeS.Str) = "") Then
             MessageBox.Show("商品1が指定されていません。")
             fps_list.SetActiveCell(0, 2)
             Return False
@@ -134,28 +134,28 @@ Public Class Frm_syohin
     ''' are joined in slot order 1, 2, 3.
     ''' </summary>
     Private Sub GetData()
-        BuyDetail.syohin_id1 = BlankCheckValue(fps_list.Cells(0, 2).Value, TypeS.ForH).ToString
-        BuyDetail.syohin_name1 = BlankCheckValue(fps_list.Cells(0, 4).Value, TypeS.ForH).ToString
-        BuyDetail.Syohin_tanka1 = BlankCheckValue(fps_list.Cells(1, 6).Value, TypeS.ForD).ToString
-        BuyDetail.Syohin_su1 = BlankCheckValue(fps_list.Cells(1, 2).Value, TypeS.ForD).ToString
-        BuyDetail.Syohin_amount1 = BlankCheckValue(fps_list.Cells(1, 9).Value, TypeS.ForD).ToString
+        BuyDetail.syohin_id1 = BlankCheckValue(fps_list.Cells(0, 2).Value, TypeS.Str).ToString
+        BuyDetail.syohin_name1 = BlankCheckValue(fps_list.Cells(0, 4).Value, TypeS.Str).ToString
+        BuyDetail.Syohin_tanka1 = BlankCheckValue(fps_list.Cells(1, 6).Value, TypeS.Num).ToString
+        BuyDetail.Syohin_su1 = BlankCheckValue(fps_list.Cells(1, 2).Value, TypeS.Num).ToString
+        BuyDetail.Syohin_amount1 = BlankCheckValue(fps_list.Cells(1, 9).Value, TypeS.Num).ToString
 
-        BuyDetail.syohin_id2 = BlankCheckValue(fps_list.Cells(2, 2).Value, TypeS.ForH).ToString
-        BuyDetail.syohin_name2 = BlankCheckValue(fps_list.Cells(2, 4).Value, TypeS.ForH).ToString
-        BuyDetail.Syohin_tanka2 = BlankCheckValue(fps_list.Cells(3, 6).Value, TypeS.ForD).ToString
-        BuyDetail.Syohin_su2 = BlankCheckValue(fps_list.Cells(3, 2).Value, TypeS.ForD).ToString
-        BuyDetail.Syohin_amount2 = BlankCheckValue(fps_list.Cells(3, 9).Value, TypeS.ForD).ToString
+        BuyDetail.syohin_id2 = BlankCheckValue(fps_list.Cells(2, 2).Value, TypeS.Str).ToString
+        BuyDetail.syohin_name2 = BlankCheckValue(fps_list.Cells(2, 4).Value, TypeS.Str).ToString
+        BuyDetail.Syohin_tanka2 = BlankCheckValue(fps_list.Cells(3, 6).Value, TypeS.Num).ToString
+        BuyDetail.Syohin_su2 = BlankCheckValue(fps_list.Cells(3, 2).Value, TypeS.Num).ToString
+        BuyDetail.Syohin_amount2 = BlankCheckValue(fps_list.Cells(3, 9).Value, TypeS.Num).ToString
 
-        BuyDetail.syohin_id3 = BlankCheckValue(fps_list.Cells(4, 2).Value, TypeS.ForH).ToString
-        BuyDetail.syohin_name3 = BlankCheckValue(fps_list.Cells(4, 4).Value, TypeS.ForH).ToString
-        BuyDetail.Syohin_tanka3 = BlankCheckValue(fps_list.Cells(5, 6).Value, TypeS.ForD).ToString
-        BuyDetail.Syohin_su3 = BlankCheckValue(fps_list.Cells(5, 2).Value, TypeS.ForD).ToString
-        BuyDetail.Syohin_amount3 = BlankCheckValue(fps_list.Cells(5, 9).Value, TypeS.ForD).ToString
+        BuyDetail.syohin_id3 = BlankCheckValue(fps_list.Cells(4, 2).Value, TypeS.Str).ToString
+        BuyDetail.syohin_name3 = BlankCheckValue(fps_list.Cells(4, 4).Value, TypeS.Str).ToString
+        BuyDetail.Syohin_tanka3 = BlankCheckValue(fps_list.Cells(5, 6).Value, TypeS.Num).ToString
+        BuyDetail.Syohin_su3 = BlankCheckValue(fps_list.Cells(5, 2).Value, TypeS.Num).ToString
+        BuyDetail.Syohin_amount3 = BlankCheckValue(fps_list.Cells(5, 9).Value, TypeS.Num).ToString
 
-        BuyDetail.Soryo = BlankCheckValue(fps_list.Cells(6, 9).Value, TypeS.ForD).ToString
+        BuyDetail.Soryo = BlankCheckValue(fps_list.Cells(6, 9).Value, TypeS.Num).ToString
         BuyDetail.nosi = is_noshi
-        BuyDetail.noshi_name = BlankCheckValue(fps_list.Cells(6, 2).Value, TypeS.ForH).ToString
-        BuyDetail.tekiyo_cd = BlankCheckValue(fps_list.Cells(7, 2).Value, TypeS.ForH).ToString
+        BuyDetail.noshi_name = BlankCheckValue(fps_list.Cells(6, 2).Value, TypeS.Str).ToString
+        BuyDetail.tekiyo_cd = BlankCheckValue(fps_list.Cells(7, 2).Value, TypeS.Str).ToString
 
         If is_kumi1 Then
             BuyDetail.is_kumi1 = "1"
@@ -173,12 +173,12 @@ Public Class Frm_syohin
             BuyDetail.is_kumi3 = "0"
         End If
 
-        BuyDetail.juryo1 = BlankCheckValue(is_juryo1, TypeS.ForD).ToString
-        BuyDetail.juryo2 = BlankCheckValue(is_juryo2, TypeS.ForD).ToString
-        BuyDetail.juryo3 = BlankCheckValue(is_juryo3, TypeS.ForD).ToString
-        BuyDetail.group1 = BlankCheckValue(is_soryoGroup1, TypeS.ForH).ToString
-        BuyDetail.group2 = BlankCheckValue(is_soryoGroup2, TypeS.ForH).ToString
-        BuyDetail.group3 = BlankCheckValue(is_soryoGroup3, TypeS.ForH).ToString
+        BuyDetail.juryo1 = BlankCheckValue(is_juryo1, TypeS.Num).ToString
+        BuyDetail.juryo2 = BlankCheckValue(is_juryo2, TypeS.Num).ToString
+        BuyDetail.juryo3 = BlankCheckValue(is_juryo3, TypeS.Num).ToString
+        BuyDetail.group1 = BlankCheckValue(is_soryoGroup1, TypeS.Str).ToString
+        BuyDetail.group2 = BlankCheckValue(is_soryoGroup2, TypeS.Str).ToString
+        BuyDetail.group3 = BlankCheckValue(is_soryoGroup3, TypeS.Str).ToString
 
         Dim U As New List(Of cls.buy_detail_utiwake)
         For Each tmp As cls.buy_detail_utiwake In utiwake1_
@@ -313,12 +313,12 @@ Public Class Frm_syohin
         End If
 
 
-        is_juryo1 = Convert.ToDecimal(BlankCheckValue(BuyDetail.juryo1, TypeS.ForD))
-        is_juryo2 = Convert.ToDecimal(BlankCheckValue(BuyDetail.juryo2, TypeS.ForD))
-        is_juryo3 = Convert.ToDecimal(BlankCheckValue(BuyDetail.juryo3, TypeS.ForD))
-        is_soryoGroup1 = BlankCheckValue(BuyDetail.group1, TypeS.ForH).ToString
-        is_soryoGroup2 = BlankCheckValue(BuyDetail.group2, TypeS.ForH).ToString
-        is_soryoGroup3 = BlankCheckValue(BuyDetail.group3, TypeS.ForH).ToString
+        is_juryo1 = Convert.ToDecimal(BlankCheckValue(BuyDetail.juryo1, TypeS.Num))
+        is_juryo2 = Convert.ToDecimal(BlankCheckValue(BuyDetail.juryo2, TypeS.Num))
+        is_juryo3 = Convert.ToDecimal(BlankCheckValue(BuyDetail.juryo3, TypeS.Num))
+        is_soryoGroup1 = BlankCheckValue(BuyDetail.group1, TypeS.Str).ToString
+        is_soryoGroup2 = BlankCheckValue(BuyDetail.group2, TypeS.Str).ToString
+        is_soryoGroup3 = BlankCheckValue(BuyDetail.group3, TypeS.Str).ToString
         utiwake1_.Clear()
         utiwake2_.Clear()
         utiwake3_.Clear()
@@ -510,9 +510,9 @@ Public Class Frm_syohin
         Dim Juryo2 As Decimal = 0
         Dim Juryo3 As Decimal = 0
 
-        Juryo1 = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(1, 2).Value, TypeS.ForD))
-        Juryo2 = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(3, 2).Value, TypeS.ForD))
-        Juryo3 = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(5, 2).Value, TypeS.ForD))
+        Juryo1 = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(1, 2).Value, TypeS.Num))
+        Juryo2 = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(3, 2).Value, TypeS.Num))
+        Juryo3 = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(5, 2).Value, TypeS.Num))
 
         TotalJuryo = (Me.is_juryo1 * Juryo1) + (Me.is_juryo2 * Juryo2) + (Me.is_juryo3 * Juryo3)
         Dim wClsSoryo As New cls.Cls_syohin
@@ -872,11 +872,11 @@ Public Class Frm_syohin
             Case 3
                 Select Case e.Row
                     Case 0
-                        ue_LookupSyohin(BlankCheckValue(fps_list.Cells(e.Row, e.Column).Value, TypeS.ForH), 1)
+                        ue_LookupSyohin(BlankCheckValue(fps_list.Cells(e.Row, e.Column).Value, TypeS.Str), 1)
                     Case 2
-                        ue_LookupSyohin(BlankCheckValue(fps_list.Cells(e.Row, e.Column).Value, TypeS.ForH), 2)
+                        ue_LookupSyohin(BlankCheckValue(fps_list.Cells(e.Row, e.Column).Value, TypeS.Str), 2)
                     Case 4
-                        ue_LookupSyohin(BlankCheckValue(fps_list.Cells(e.Row, e.Column).Value, TypeS.ForH), 3)
+                        ue_LookupSyohin(BlankCheckValue(fps_list.Cells(e.Row, e.Column).Value, TypeS.Str), 3)
                 End Select
             Case 10
                 Select Case e.Row
@@ -902,7 +902,7 @@ Public Class Frm_syohin
     ''' <summary>Routes Enter from the cell editor to fp_list_KeyDown and keeps the value before the edit.</summary>
     Private Sub fp_list_EditModeOn(sender As Object, e As EventArgs)
         AddHandler fp_list.EditingControl.KeyDown, AddressOf fp_list_KeyDown
-        maevalue = BlankCheckValue(fps_list.Cells(fps_list.ActiveRowIndex, fps_list.ActiveColumnIndex).Value, TypeS.ForH).ToString
+        maevalue = BlankCheckValue(fps_list.Cells(fps_list.ActiveRowIndex, fps_list.ActiveColumnIndex).Value, TypeS.Str).ToString
     End Sub
 
     ''' <summary>

@@ -147,32 +147,32 @@ Partial Public Class Uct_cust
                 ' The id is zero-padded to six digits, for example 42 becomes "000042".
                 Me.lbl_Customer_id.Text = CType(row("Customer_id"), Long).ToString("000000")
                 Me.cb_Customer_id.Text = CType(row("Customer_id"), Long).ToString("000000")
-                Me.txt_Customer_tel.Text = (BlankCheckValue(row("Customer_tel"), TypeS.TypeString)).ToString
-                Me.txt_customer_name.Text = (BlankCheckValue(row("Customer_name"), TypeS.TypeString)).ToString
-                Me.txt_Customer_kana.Text = (BlankCheckValue(row("Customer_kana"), TypeS.TypeString)).ToString
-                Me.txt_Customer_name2.Text = (BlankCheckValue(row("Customer_name2"), TypeS.TypeString)).ToString
+                Me.txt_Customer_tel.Text = (BlankCheckValue(row("Customer_tel"), TypeS.Str)).ToString
+                Me.txt_customer_name.Text = (BlankCheckValue(row("Customer_name"), TypeS.Str)).ToString
+                Me.txt_Customer_kana.Text = (BlankCheckValue(row("Customer_kana"), TypeS.Str)).ToString
+                Me.txt_Customer_name2.Text = (BlankCheckValue(row("Customer_name2"), TypeS.Str)).ToString
                 ' A DBNull value gives an empty string, and VB treats an empty string as equal to
                 ' Nothing. Both select the first honorific entry, while a new record defaults to
                 ' the second.
                 If row("keisyo").ToString = Nothing Then
                     Me.cbo_keisyo.SelectedIndex = 0
                 Else
-                    Me.cbo_keisyo.SelectedValue = BlankCheckValue(row("keisyo"), TypeS.TypeString)
+                    Me.cbo_keisyo.SelectedValue = BlankCheckValue(row("keisyo"), TypeS.Str)
                 End If
-                Me.txt_Customer_zip.Text = (BlankCheckValue(row("Customer_zip"), TypeS.TypeString)).ToString
-                Me.txt_Customer_add1.Text = (BlankCheckValue(row("Customer_add1"), TypeS.TypeString)).ToString
-                Me.txt_Customer_add2.Text = (BlankCheckValue(row("Customer_add2"), TypeS.TypeString)).ToString
-                Me.txt_Customer_add3.Text = (BlankCheckValue(row("Customer_add3"), TypeS.TypeString)).ToString
-                Me.txt_Customer_fax.Text = (BlankCheckValue(row("Customer_fax"), TypeS.TypeString)).ToString
-                Me.txt_Customer_tel2.Text = (BlankCheckValue(row("Customer_tel2"), TypeS.TypeString)).ToString
-                Me.txt_Customer_keitai.Text = (BlankCheckValue(row("Customer_keitai"), TypeS.TypeString)).ToString
-                Me.txt_Customer_email.Text = (BlankCheckValue(row("Customer_email"), TypeS.TypeString)).ToString
+                Me.txt_Customer_zip.Text = (BlankCheckValue(row("Customer_zip"), TypeS.Str)).ToString
+                Me.txt_Customer_add1.Text = (BlankCheckValue(row("Customer_add1"), TypeS.Str)).ToString
+                Me.txt_Customer_add2.Text = (BlankCheckValue(row("Customer_add2"), TypeS.Str)).ToString
+                Me.txt_Customer_add3.Text = (BlankCheckValue(row("Customer_add3"), TypeS.Str)).ToString
+                Me.txt_Customer_fax.Text = (BlankCheckValue(row("Customer_fax"), TypeS.Str)).ToString
+                Me.txt_Customer_tel2.Text = (BlankCheckValue(row("Customer_tel2"), TypeS.Str)).ToString
+                Me.txt_Customer_keitai.Text = (BlankCheckValue(row("Customer_keitai"), TypeS.Str)).ToString
+                Me.txt_Customer_email.Text = (BlankCheckValue(row("Customer_email"), TypeS.Str)).ToString
 
                 If row("seikyu_cd").ToString <> Nothing Then
                     ' Only a code found past position 0 changes the selection. A code that isn't
                     ' in the list leaves the index that ue_new reset.
-                    If ListSeikyu.IndexOf((BlankCheckValue(row("seikyu_cd"), TypeS.TypeString)).ToString) > 0 Then
-                        Me.cbo_seikyu.SelectedIndex = ListSeikyu.IndexOf((BlankCheckValue(row("seikyu_cd"), TypeS.TypeString)).ToString)
+                    If ListSeikyu.IndexOf((BlankCheckValue(row("seikyu_cd"), TypeS.Str)).ToString) > 0 Then
+                        Me.cbo_seikyu.SelectedIndex = ListSeikyu.IndexOf((BlankCheckValue(row("seikyu_cd"), TypeS.Str)).ToString)
                     End If
                 End If
 
@@ -199,10 +199,10 @@ Partial Public Class Uct_cust
                 If row("hasusyori_kbn").ToString = Nothing Then
                     Me.cbo_hasusyori_kbn.SelectedIndex = -1
                 Else
-                    Me.cbo_hasusyori_kbn.SelectedValue = BlankCheckValue(row("hasusyori_kbn"), TypeS.TypeString)
+                    Me.cbo_hasusyori_kbn.SelectedValue = BlankCheckValue(row("hasusyori_kbn"), TypeS.Str)
                 End If
 
-                Me.lbl_ini_dentype.Text = (BlankCheckValue(row("denname"), TypeS.TypeString)).ToString
+                Me.lbl_ini_dentype.Text = (BlankCheckValue(row("denname"), TypeS.Str)).ToString
 
                 If row("cust_bunrui").ToString <> Nothing Then
                     If Me.cbo_cust_bunrui.Items.IndexOf(row("cust_bunrui").ToString) > 0 Then
@@ -216,7 +216,7 @@ Partial Public Class Uct_cust
                     End If
                 End If
 
-                Me.txt_priority_comment.Text = (BlankCheckValue(row("priority_comment"), TypeS.TypeString)).ToString
+                Me.txt_priority_comment.Text = (BlankCheckValue(row("priority_comment"), TypeS.Str)).ToString
 
                 ' The priority comment is editable only when a priority other than the first entry
                 ' is selected.
@@ -226,13 +226,13 @@ Partial Public Class Uct_cust
                     Me.txt_priority_comment.Enabled = True
                 End If
 
-                Me.txt_cust_memo.Text = (BlankCheckValue(row("cust_memo"), TypeS.TypeString)).ToString
-                Me.txt_cust_memo2.Text = (BlankCheckValue(row("cust_memo2"), TypeS.TypeString)).ToString
+                Me.txt_cust_memo.Text = (BlankCheckValue(row("cust_memo"), TypeS.Str)).ToString
+                Me.txt_cust_memo2.Text = (BlankCheckValue(row("cust_memo2"), TypeS.Str)).ToString
 
                 ' Only "1" checks the box. Null, empty or any other value leaves it unchecked.
-                If (BlankCheckValue(row("dmejectflg"), TypeS.TypeString)).ToString <> "" Then
+                If (BlankCheckValue(row("dmejectflg"), TypeS.Str)).ToString <> "" Then
 
-                    If (BlankCheckValue(row("dmejectflg"), TypeS.TypeString)).ToString = "1" Then
+                    If (BlankCheckValue(row("dmejectflg"), TypeS.Str)).ToString = "1" Then
                         Me.dm_eject.Checked = True
                     Else
                         Me.dm_eject.Checked = False
@@ -242,7 +242,7 @@ Partial Public Class Uct_cust
                     Me.dm_eject.Checked = False
                 End If
 
-                Call ShowBalloonTip((BlankCheckValue(row("priority_cd"), TypeS.TypeString)).ToString, (BlankCheckValue(row("priority_comment"), TypeS.TypeString)).ToString)
+                Call ShowBalloonTip((BlankCheckValue(row("priority_cd"), TypeS.Str)).ToString, (BlankCheckValue(row("priority_comment"), TypeS.Str)).ToString)
             Next
             Me.pnl_main.ResumeLayout(True)
 
@@ -437,8 +437,8 @@ Partial Public Class Uct_cust
         Else
             Me.dm_eject.Checked = False
         End If
-        If Me.ListSeikyu.IndexOf(BlankCheckValue(data.Cseikyucd, TypeS.TypeString)) > 0 Then
-            Me.cbo_seikyu.SelectedIndex = Me.ListSeikyu.IndexOf(BlankCheckValue(data.Cseikyucd, TypeS.TypeString))
+        If Me.ListSeikyu.IndexOf(BlankCheckValue(data.Cseikyucd, TypeS.Str)) > 0 Then
+            Me.cbo_seikyu.SelectedIndex = Me.ListSeikyu.IndexOf(BlankCheckValue(data.Cseikyucd, TypeS.Str))
         Else
             Me.cbo_seikyu.SelectedIndex = 0
         End If
@@ -457,7 +457,7 @@ Partial Public Class Uct_cust
         Me.cbo_hasusyori_kbn.SelectedValue = data.Chasusyori
         Me.txt_cust_memo.Text = data.Cmemo
         Me.txt_cust_memo2.Text = data.Cmemo2
-        If Me.ListPriority.IndexOf(BlankCheckValue(data.Cpriority, TypeS.TypeString)) > 0 Then
+        If Me.ListPriority.IndexOf(BlankCheckValue(data.Cpriority, TypeS.Str)) > 0 Then
             Me.cbo_priority.SelectedIndex = Me.ListPriority.IndexOf(data.Cpriority)
         Else
             Me.cbo_priority.SelectedIndex = 0

@@ -202,9 +202,9 @@ Partial Public Class Uct_cust
         Dim record As Long = reclass.Tables(0).Rows.Count
         If record = 1 Then
             For Each dr As System.Data.DataRow In reclass.Tables(0).Rows
-                Me.txt_Customer_add1.Text = BlankCheckValue(dr("ken"), TypeS.str)
-                Me.txt_Customer_add2.Text = BlankCheckValue(dr("city"), TypeS.str)
-                Me.txt_Customer_add3.Text = BlankCheckValue(dr("town"), TypeS.str)
+                Me.txt_Customer_add1.Text = BlankCheckValue(dr("ken"), TypeS.Str)
+                Me.txt_Customer_add2.Text = BlankCheckValue(dr("city"), TypeS.Str)
+                Me.txt_Customer_add3.Text = BlankCheckValue(dr("town"), TypeS.Str)
             Next
 
         ElseIf record > 1 Then
@@ -461,7 +461,7 @@ Partial Public Class Uct_cust
 
         If SeikyuClass.Tables(0).Rows.Count > 0 Then
             For Each dr As System.Data.DataRow In SeikyuClass.Tables(0).Rows
-                Me.cbo_cust_bunrui.Items.Add(BlankCheckValue(dr("cust_bunrui"), TypeS.str))
+                Me.cbo_cust_bunrui.Items.Add(BlankCheckValue(dr("cust_bunrui"), TypeS.Str))
             Next
         End If
 
@@ -491,7 +491,7 @@ Partial Public Class Uct_cust
         If SeikyuClass.Tables(0).Rows.Count > 0 Then
             For Each dr As System.Data.DataRow In SeikyuClass.Tables(0).Rows
                 ListSeikyu.Add(dr("Customer_id").ToString)
-                Me.cbo_seikyu.Items.Add(BlankCheckValue(dr("Customer_name"), TypeS.str))
+                Me.cbo_seikyu.Items.Add(BlankCheckValue(dr("Customer_name"), TypeS.Str))
             Next
         End If
 
@@ -566,7 +566,7 @@ Partial Public Class Uct_cust
             For Each dr As System.Data.DataRow In reclass.Tables(0).Rows
                 Me.ListPriority.Add(dr("priority_cd").ToString)
                 Me.ListPriority_Color.Add(dr("colorcd").ToString)
-                PriorityName.Add(BlankCheckValue(dr("priority_name"), TypeS.str))
+                PriorityName.Add(BlankCheckValue(dr("priority_name"), TypeS.Str))
             Next
         End If
 

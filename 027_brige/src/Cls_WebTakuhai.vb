@@ -89,8 +89,8 @@ Public Class Cls_WebTakuhai
             ' Line breaks become "/" so the note stays on one line. It is cut to 50 characters
             ' only after this replacement.
             bikou = bikou.Replace(System.Environment.NewLine, "/")
-            daihiki = CDec(BlankCheckValue(dr.Item("daihiki"), cmn.cmnModule.TypeS.DECE))
-            soyry = CDec(BlankCheckValue(dr.Item("soryo"), cmn.cmnModule.TypeS.DECE))
+            daihiki = CDec(BlankCheckValue(dr.Item("daihiki"), cmn.cmnModule.TypeS.Num))
+            soyry = CDec(BlankCheckValue(dr.Item("soryo"), cmn.cmnModule.TypeS.Num))
             kibo_ji = CStr(BlankCheckValue(dr.Item("kibo_jikan")))
 
             ' Over-long values are cut to the column width and a warning is added to errdata. The
@@ -406,7 +406,7 @@ Public Class Cls_WebTakuhai
                 Dim amount As Decimal = 0
                 ' Line amount = quantity × unit price, for example 3 × 1200 = 3600. Blank values
                 ' are converted through BlankCheckValue before CDec.
-                amount = CDec(BlankCheckValue(dr.Item("suryo"), TypeS.DECE)) * CDec(BlankCheckValue(dr.Item("tanka"), TypeS.DECE))
+                amount = CDec(BlankCheckValue(dr.Item("suryo"), TypeS.Num)) * CDec(BlankCheckValue(dr.Item("tanka"), TypeS.Num))
                 Dim kbn As String = ""
                 Select Case w
                     Case 1

@@ -535,8 +535,8 @@ Public Class Frm_MailSyokai
 
                             spdModel.AddRows(count, 1)
 
-                            spdModel.SetValue(count, 2, cmn.cmnModule.BlankCheckValue(ldr.Item("Customer_name"), cmn.cmnModule.TypeS.GetString))
-                            spdModel.SetValue(count, 3, cmn.cmnModule.BlankCheckValue(ldr.Item("Customer_add1"), cmn.cmnModule.TypeS.GetString))
+                            spdModel.SetValue(count, 2, cmn.cmnModule.BlankCheckValue(ldr.Item("Customer_name"), cmn.cmnModule.TypeS.Str))
+                            spdModel.SetValue(count, 3, cmn.cmnModule.BlankCheckValue(ldr.Item("Customer_add1"), cmn.cmnModule.TypeS.Str))
 
 
                             ' IsNull in the SQL turns a missing flag into '0', which shows as ×.
@@ -1126,8 +1126,8 @@ Public Class Frm_MailSyokai
         If ds.Tables(0).Rows.Count > 0 Then
 
             For Each dr In ds.Tables(0).Rows
-                TekiyoList.Add(cmn.cmnModule.BlankCheckValue(dr.Item("tekiyo_cd"), cmn.cmnModule.TypeS.GetString).ToString)
-                cbo_tekiyo.Items.Add(cmn.cmnModule.BlankCheckValue(dr.Item("tekiyo_name"), cmn.cmnModule.TypeS.GetString))
+                TekiyoList.Add(cmn.cmnModule.BlankCheckValue(dr.Item("tekiyo_cd"), cmn.cmnModule.TypeS.Str).ToString)
+                cbo_tekiyo.Items.Add(cmn.cmnModule.BlankCheckValue(dr.Item("tekiyo_name"), cmn.cmnModule.TypeS.Str))
 
             Next
 
@@ -1165,8 +1165,8 @@ Public Class Frm_MailSyokai
         If ds.Tables(0).Rows.Count > 0 Then
 
             For Each dr In ds.Tables(0).Rows
-                DentypeList.Add(cmn.cmnModule.BlankCheckValue(dr.Item("dentype"), cmn.cmnModule.TypeS.GetString).ToString)
-                cbo_dentype.Items.Add(cmn.cmnModule.BlankCheckValue(dr.Item("denname"), cmn.cmnModule.TypeS.GetString))
+                DentypeList.Add(cmn.cmnModule.BlankCheckValue(dr.Item("dentype"), cmn.cmnModule.TypeS.Str).ToString)
+                cbo_dentype.Items.Add(cmn.cmnModule.BlankCheckValue(dr.Item("denname"), cmn.cmnModule.TypeS.Str))
             Next
 
             cbo_dentype.SelectedIndex = 0
@@ -1205,11 +1205,11 @@ Public Class Frm_MailSyokai
         If ds.Tables(0).Rows.Count > 0 Then
 
             For Each dr In ds.Tables(0).Rows
-                SyohinList.Add(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_cd"), cmn.cmnModule.TypeS.GetString).ToString)
+                SyohinList.Add(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_cd"), cmn.cmnModule.TypeS.Str).ToString)
                 ' The display text is serchcd padded to 5 characters, then ":" and the name, e.g.
                 ' "12" becomes "12   :" followed by the name.
-                cmb_syohin.Items.Add(CType(cmn.cmnModule.BlankCheckValue(dr.Item("serchcd"), cmn.cmnModule.TypeS.GetString).ToString.PadRight(5) & ":" & cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name"), cmn.cmnModule.TypeS.GetString).ToString, String))
-                SyohinNameList.Add(CType(cmn.cmnModule.BlankCheckValue(dr.Item("serchcd"), cmn.cmnModule.TypeS.GetString).ToString.PadRight(5) & ":" & cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name"), cmn.cmnModule.TypeS.GetString).ToString, String))
+                cmb_syohin.Items.Add(CType(cmn.cmnModule.BlankCheckValue(dr.Item("serchcd"), cmn.cmnModule.TypeS.Str).ToString.PadRight(5) & ":" & cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name"), cmn.cmnModule.TypeS.Str).ToString, String))
+                SyohinNameList.Add(CType(cmn.cmnModule.BlankCheckValue(dr.Item("serchcd"), cmn.cmnModule.TypeS.Str).ToString.PadRight(5) & ":" & cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name"), cmn.cmnModule.TypeS.Str).ToString, String))
             Next
 
             ' No product is selected at first, so no product filter applies until one is chosen.
@@ -1246,8 +1246,8 @@ Public Class Frm_MailSyokai
         If ds.Tables(0).Rows.Count > 0 Then
 
             For Each dr In ds.Tables(0).Rows
-                SyobunList.Add(cmn.cmnModule.BlankCheckValue(dr.Item("hinsyu_cd"), cmn.cmnModule.TypeS.GetString).ToString)
-                cmb_syobun.Items.Add(cmn.cmnModule.BlankCheckValue(dr.Item("hinsyu_name"), cmn.cmnModule.TypeS.GetString))
+                SyobunList.Add(cmn.cmnModule.BlankCheckValue(dr.Item("hinsyu_cd"), cmn.cmnModule.TypeS.Str).ToString)
+                cmb_syobun.Items.Add(cmn.cmnModule.BlankCheckValue(dr.Item("hinsyu_name"), cmn.cmnModule.TypeS.Str))
             Next
 
             cmb_syobun.SelectedIndex = -1

@@ -123,28 +123,28 @@ Partial Public Class Uct_CTIcust_main
             For Each dr In ds.Tables(0).Rows
                 ' Zero-padded to six digits, for example 42 shows as "000042".
                 lbl_Customer_id.Text = CLng(dr.Item("Customer_id")).ToString("000000")
-                txt_Customer_tel.Text = BlankCheckValue(dr.Item("Customer_tel"), TypeS.TypeString).ToString
-                txt_customer_name.Text = BlankCheckValue(dr.Item("Customer_name"), TypeS.TypeString).ToString
-                txt_Customer_kana.Text = BlankCheckValue(dr.Item("Customer_kana"), TypeS.TypeString).ToString
-                txt_Customer_name2.Text = BlankCheckValue(dr.Item("Customer_name2"), TypeS.TypeString).ToString
+                txt_Customer_tel.Text = BlankCheckValue(dr.Item("Customer_tel"), TypeS.Str).ToString
+                txt_customer_name.Text = BlankCheckValue(dr.Item("Customer_name"), TypeS.Str).ToString
+                txt_Customer_kana.Text = BlankCheckValue(dr.Item("Customer_kana"), TypeS.Str).ToString
+                txt_Customer_name2.Text = BlankCheckValue(dr.Item("Customer_name2"), TypeS.Str).ToString
                 If dr.Item("keisyo").ToString = vbNullString Then
                     cbo_keisyo.SelectedIndex = 0
                 Else
-                    cbo_keisyo.SelectedValue = BlankCheckValue(dr.Item("keisyo"), TypeS.TypeString)
+                    cbo_keisyo.SelectedValue = BlankCheckValue(dr.Item("keisyo"), TypeS.Str)
                 End If
-                txt_Customer_zip.Text = BlankCheckValue(dr.Item("Customer_zip"), TypeS.TypeString).ToString
-                txt_Customer_add1.Text = BlankCheckValue(dr.Item("Customer_add1"), TypeS.TypeString).ToString
-                txt_Customer_add2.Text = BlankCheckValue(dr.Item("Customer_add2"), TypeS.TypeString).ToString
-                txt_Customer_add3.Text = BlankCheckValue(dr.Item("Customer_add3"), TypeS.TypeString).ToString
-                txt_Customer_fax.Text = BlankCheckValue(dr.Item("Customer_fax"), TypeS.TypeString).ToString
-                txt_Customer_tel2.Text = BlankCheckValue(dr.Item("Customer_tel2"), TypeS.TypeString).ToString
-                txt_Customer_keitai.Text = BlankCheckValue(dr.Item("Customer_keitai"), TypeS.TypeString).ToString
-                txt_Customer_email.Text = BlankCheckValue(dr.Item("Customer_email"), TypeS.TypeString).ToString
+                txt_Customer_zip.Text = BlankCheckValue(dr.Item("Customer_zip"), TypeS.Str).ToString
+                txt_Customer_add1.Text = BlankCheckValue(dr.Item("Customer_add1"), TypeS.Str).ToString
+                txt_Customer_add2.Text = BlankCheckValue(dr.Item("Customer_add2"), TypeS.Str).ToString
+                txt_Customer_add3.Text = BlankCheckValue(dr.Item("Customer_add3"), TypeS.Str).ToString
+                txt_Customer_fax.Text = BlankCheckValue(dr.Item("Customer_fax"), TypeS.Str).ToString
+                txt_Customer_tel2.Text = BlankCheckValue(dr.Item("Customer_tel2"), TypeS.Str).ToString
+                txt_Customer_keitai.Text = BlankCheckValue(dr.Item("Customer_keitai"), TypeS.Str).ToString
+                txt_Customer_email.Text = BlankCheckValue(dr.Item("Customer_email"), TypeS.Str).ToString
                 If dr.Item("seikyu_cd").ToString <> vbNullString Then
                     ' Index 0 is the blank entry, so only a real billing customer is selected. An
                     ' unmatched code leaves the current selection.
-                    If ListSeikyu.IndexOf(BlankCheckValue(dr.Item("seikyu_cd"), TypeS.TypeString).ToString) > 0 Then
-                        cbo_seikyu.SelectedIndex = ListSeikyu.IndexOf(BlankCheckValue(dr.Item("seikyu_cd"), TypeS.TypeString).ToString)
+                    If ListSeikyu.IndexOf(BlankCheckValue(dr.Item("seikyu_cd"), TypeS.Str).ToString) > 0 Then
+                        cbo_seikyu.SelectedIndex = ListSeikyu.IndexOf(BlankCheckValue(dr.Item("seikyu_cd"), TypeS.Str).ToString)
                     End If
                 End If
                 If dr.Item("send_flg").ToString = "1" Then
@@ -169,9 +169,9 @@ Partial Public Class Uct_CTIcust_main
                 If dr.Item("hasusyori_kbn").ToString = vbNullString Then
                     cbo_hasusyori_kbn.SelectedIndex = -1
                 Else
-                    cbo_hasusyori_kbn.SelectedValue = BlankCheckValue(dr.Item("hasusyori_kbn"), TypeS.TypeString)
+                    cbo_hasusyori_kbn.SelectedValue = BlankCheckValue(dr.Item("hasusyori_kbn"), TypeS.Str)
                 End If
-                lbl_ini_dentype.Text = BlankCheckValue(dr.Item("denname"), TypeS.TypeString).ToString           '伝票名
+                lbl_ini_dentype.Text = BlankCheckValue(dr.Item("denname"), TypeS.Str).ToString           '伝票名
                 If dr.Item("cust_bunrui").ToString <> vbNullString Then
                     ' Classification is matched by its display text, which is also what ue_update
                     ' stores.
@@ -186,7 +186,7 @@ Partial Public Class Uct_CTIcust_main
                 End If
                 ' Set after the priority selection because moving to index 0 raises
                 ' SelectedIndexChanged, which clears this text.
-                txt_priority_comment.Text = BlankCheckValue(dr.Item("priority_comment"), TypeS.TypeString).ToString
+                txt_priority_comment.Text = BlankCheckValue(dr.Item("priority_comment"), TypeS.Str).ToString
                 ' Set here as well because SelectedIndexChanged does not fire when the index is
                 ' already the loaded one.
                 If cbo_priority.SelectedIndex = 0 Then
@@ -194,13 +194,13 @@ Partial Public Class Uct_CTIcust_main
                 Else
                     txt_priority_comment.Enabled = True
                 End If
-                txt_cust_memo.Text = BlankCheckValue(dr.Item("cust_memo"), TypeS.TypeString).ToString
-                txt_cust_memo2.Text = BlankCheckValue(dr.Item("cust_memo2"), TypeS.TypeString).ToString
-                txt_syaten.Text = BlankCheckValue(dr.Item("syatencd"), TypeS.TypeString).ToString
+                txt_cust_memo.Text = BlankCheckValue(dr.Item("cust_memo"), TypeS.Str).ToString
+                txt_cust_memo2.Text = BlankCheckValue(dr.Item("cust_memo2"), TypeS.Str).ToString
+                txt_syaten.Text = BlankCheckValue(dr.Item("syatencd"), TypeS.Str).ToString
 
                 ' Only "1" checks the box, and null or any other value leaves it unchecked.
-                If BlankCheckValue(dr.Item("dmejectflg"), TypeS.TypeString).ToString <> "" Then
-                    If BlankCheckValue(dr.Item("dmejectflg"), TypeS.TypeString).ToString = "1" Then
+                If BlankCheckValue(dr.Item("dmejectflg"), TypeS.Str).ToString <> "" Then
+                    If BlankCheckValue(dr.Item("dmejectflg"), TypeS.Str).ToString = "1" Then
                         dm_eject.Checked = True
                     Else
                         dm_eject.Checked = False
@@ -539,9 +539,9 @@ Partial Public Class Uct_CTIcust_main
         ' form, and no row changes nothing.
         If rtncode = 1 Then
             For Each dr As DataRow In ds.Tables(0).Rows
-                txt_Customer_add1.Text = BlankCheckValue(dr.Item("ken"), TypeS.TypeString)
-                txt_Customer_add2.Text = BlankCheckValue(dr.Item("city"), TypeS.TypeString)
-                txt_Customer_add3.Text = BlankCheckValue(dr.Item("town"), TypeS.TypeString)
+                txt_Customer_add1.Text = BlankCheckValue(dr.Item("ken"), TypeS.Str)
+                txt_Customer_add2.Text = BlankCheckValue(dr.Item("city"), TypeS.Str)
+                txt_Customer_add3.Text = BlankCheckValue(dr.Item("town"), TypeS.Str)
             Next
         ElseIf rtncode > 1 Then
             '郵便番号検索
@@ -729,7 +729,7 @@ Partial Public Class Uct_CTIcust_main
         Dim li_cnt As Integer = 0
         If ds.Tables(0).Rows.Count > 0 Then
             For Each dr In ds.Tables(0).Rows
-                cbo_cust_bunrui.Items.Add(BlankCheckValue(dr.Item("cust_bunrui"), TypeS.TypeString))
+                cbo_cust_bunrui.Items.Add(BlankCheckValue(dr.Item("cust_bunrui"), TypeS.Str))
             Next
         End If
 
@@ -755,7 +755,7 @@ Partial Public Class Uct_CTIcust_main
         If ds.Tables(0).Rows.Count > 0 Then
             For Each dr In ds.Tables(0).Rows
                 ListSeikyu.Add(dr.Item("Customer_id").ToString)
-                cbo_seikyu.Items.Add(BlankCheckValue(dr.Item("Customer_name"), TypeS.TypeString))
+                cbo_seikyu.Items.Add(BlankCheckValue(dr.Item("Customer_name"), TypeS.Str))
             Next
         End If
 
@@ -817,7 +817,7 @@ Partial Public Class Uct_CTIcust_main
             For Each dr In ds.Tables(0).Rows
                 ListPriority.Add(dr.Item("priority_cd").ToString)
                 ListPriority_Color.Add(dr.Item("colorcd").ToString)
-                list.Add(BlankCheckValue(dr.Item("priority_name"), TypeS.TypeString))
+                list.Add(BlankCheckValue(dr.Item("priority_name"), TypeS.Str))
             Next
         End If
         cbo_priority.Items.AddRange(list.ToArray)
@@ -1463,7 +1463,7 @@ Partial Public Class Uct_CTIcust_main
             ' Colors come from ListPriority_Color at the same index. A blank code uses the normal
             ' fore color.
             If e.Index > -1 Then
-                If BlankCheckValue(ListPriority_Color.Item(e.Index), TypeS.TypeString).ToString = "" Then
+                If BlankCheckValue(ListPriority_Color.Item(e.Index), TypeS.Str).ToString = "" Then
                     ofontBrush = New SolidBrush(e.ForeColor)
                 Else
                     ofontBrush = New SolidBrush(ColorTranslator.FromHtml(ListPriority_Color.Item(e.Index)))

@@ -333,7 +333,7 @@ Public Class frm_taiou_detail
                 End If
                 txt_syagai_name.Text = Dr("status_syagai_name").ToString
 
-                rtxt_taiou.Text = cmn.BlankCheckValue(Dr("taiou_naiyo"), cmn.TypeS.S)
+                rtxt_taiou.Text = cmn.BlankCheckValue(Dr("taiou_naiyo"), cmn.TypeS.Str)
 
             Next
         End If

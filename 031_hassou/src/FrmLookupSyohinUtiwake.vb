@@ -444,9 +444,9 @@ Partial Public Class FrmLookupSyohinUtiwake
 
         Dim ls_code = fps_list.Cells(li_row, 1).Value.ToString()
         Dim ls_name = fps_list.Cells(li_row, 2).Value.ToString()
-        Dim dc_tanka As Decimal = BlankCheckValue(fps_list.Cells(li_row, 3).Value, TypeS.Decimal)
+        Dim dc_tanka As Decimal = BlankCheckValue(fps_list.Cells(li_row, 3).Value, TypeS.Num)
         Dim ls_syoflg = fps_list.Cells(li_row, 4).Value.ToString()
-        Dim ls_tani As String = BlankCheckValue(fps_list.Cells(li_row, 5).Value, TypeS.String)
+        Dim ls_tani As String = BlankCheckValue(fps_list.Cells(li_row, 5).Value, TypeS.Str)
 
         '***--- 一覧のNo1にだけ合計行を追加 ---***
         If fps_list2.RowCount = 0 Then

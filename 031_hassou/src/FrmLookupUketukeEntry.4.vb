@@ -345,10 +345,10 @@ Partial Public Class FrmLookupUketukeEntry
                                 wkstr2 = ""
                             End If
                             .SetValue(I, 4, wkstr2)
-                            .SetValue(I, 5, BlankCheckValue(s_dr.Item("irai_name"), TypeS.STR))
-                            .SetValue(I, 6, BlankCheckValue(s_dr.Item("todoke_name"), TypeS.STR))
-                            .SetValue(I, 7, BlankCheckValue(s_dr.Item("syohin_name1"), TypeS.STR))
-                            .SetValue(I, 8, BlankCheckValue(s_dr.Item("Syohin_su1"), TypeS.NUM))
+                            .SetValue(I, 5, BlankCheckValue(s_dr.Item("irai_name"), TypeS.Str))
+                            .SetValue(I, 6, BlankCheckValue(s_dr.Item("todoke_name"), TypeS.Str))
+                            .SetValue(I, 7, BlankCheckValue(s_dr.Item("syohin_name1"), TypeS.Str))
+                            .SetValue(I, 8, BlankCheckValue(s_dr.Item("Syohin_su1"), TypeS.Num))
                             If s_dr.Item("hasou_dt").ToString <> Nothing Then
                                 .SetValue(I, 9, s_dr.Item("hasou_dt"))
                             End If
@@ -357,12 +357,12 @@ Partial Public Class FrmLookupUketukeEntry
                                 .SetValue(I, 10, s_dr.Item("haitatsu_kibo_dt"))
                             End If
                             '>>>>>>>>>>2006.06.18
-                            .SetValue(I, 11, BlankCheckValue(s_dr.Item("syohin_name2"), TypeS.STR))
-                            .SetValue(I, 12, BlankCheckValue(s_dr.Item("Syohin_su2"), TypeS.NUM))
-                            .SetValue(I, 13, BlankCheckValue(s_dr.Item("syohin_name3"), TypeS.STR))
-                            .SetValue(I, 14, BlankCheckValue(s_dr.Item("Syohin_su3"), TypeS.NUM))
+                            .SetValue(I, 11, BlankCheckValue(s_dr.Item("syohin_name2"), TypeS.Str))
+                            .SetValue(I, 12, BlankCheckValue(s_dr.Item("Syohin_su2"), TypeS.Num))
+                            .SetValue(I, 13, BlankCheckValue(s_dr.Item("syohin_name3"), TypeS.Str))
+                            .SetValue(I, 14, BlankCheckValue(s_dr.Item("Syohin_su3"), TypeS.Num))
                             '<<<<<<<<<<<<<<<<<<
-                            .SetValue(I, 15, BlankCheckValue(s_dr.Item("biko"), TypeS.STR))
+                            .SetValue(I, 15, BlankCheckValue(s_dr.Item("biko"), TypeS.Str))
                             .SetValue(I, 16, s_dr.Item("den_toroku_dt"))
                             .SetValue(I, 17, s_dr.Item("Denno"))
                             '>>>>>>>>>2006.06.18
@@ -378,15 +378,15 @@ Partial Public Class FrmLookupUketukeEntry
                                 .SetValue(I, 19, "しない")
                             End If
 
-                            .SetValue(I, 20, BlankCheckValue(s_dr.Item("irai_tel"), TypeS.STR))
-                            .SetValue(I, 21, BlankCheckValue(s_dr.Item("todoke_tel"), TypeS.STR))
-                            .SetValue(I, 22, BlankCheckValue(s_dr.Item("seikyu_name"), TypeS.STR))
-                            .SetValue(I, 23, BlankCheckValue(s_dr.Item("print_flg"), TypeS.STR))
-                            .SetValue(I, 24, BlankCheckValue(s_dr.Item("seikyu_print_flg"), TypeS.STR))
-                            .SetValue(I, 25, BlankCheckValue(s_dr.Item("nyukin_kakutei_flg"), TypeS.STR))
-                            .SetValue(I, 26, BlankCheckValue(s_dr.Item("company_name"), TypeS.STR))
-                            .SetValue(I, 27, BlankCheckValue(s_dr.Item("denname"), TypeS.STR))
-                            .SetValue(I, 28, BlankCheckValue(s_dr.Item("tekiyo_cd"), TypeS.STR))
+                            .SetValue(I, 20, BlankCheckValue(s_dr.Item("irai_tel"), TypeS.Str))
+                            .SetValue(I, 21, BlankCheckValue(s_dr.Item("todoke_tel"), TypeS.Str))
+                            .SetValue(I, 22, BlankCheckValue(s_dr.Item("seikyu_name"), TypeS.Str))
+                            .SetValue(I, 23, BlankCheckValue(s_dr.Item("print_flg"), TypeS.Str))
+                            .SetValue(I, 24, BlankCheckValue(s_dr.Item("seikyu_print_flg"), TypeS.Str))
+                            .SetValue(I, 25, BlankCheckValue(s_dr.Item("nyukin_kakutei_flg"), TypeS.Str))
+                            .SetValue(I, 26, BlankCheckValue(s_dr.Item("company_name"), TypeS.Str))
+                            .SetValue(I, 27, BlankCheckValue(s_dr.Item("denname"), TypeS.Str))
+                            .SetValue(I, 28, BlankCheckValue(s_dr.Item("tekiyo_cd"), TypeS.Str))
                             '<<<<<<<<<<
 
                             I = I + 1

@@ -464,8 +464,8 @@ Partial Public Class FrmLookupUketukeEntry
         '-- 取得データをタグへ設定
         If myDs.Tables(0).Rows.Count > 0 Then
             For Each dr As DataRow In myDs.Tables(0).Rows
-                TekiyoList.Add(BlankCheckValue(dr("tekiyo_cd"), cmn.cmnModule.TypeS.TypeString).ToString)
-                cbo_tekiyo.Items.Add(BlankCheckValue(dr("tekiyo_name"), cmn.cmnModule.TypeS.TypeString))
+                TekiyoList.Add(BlankCheckValue(dr("tekiyo_cd"), cmn.cmnModule.TypeS.Str).ToString)
+                cbo_tekiyo.Items.Add(BlankCheckValue(dr("tekiyo_name"), cmn.cmnModule.TypeS.Str))
             Next
             '表示 初期設定    
             cbo_tekiyo.SelectedIndex = 0
@@ -496,8 +496,8 @@ Partial Public Class FrmLookupUketukeEntry
         '-- 取得データをタグへ設定
         If myDs.Tables(0).Rows.Count > 0 Then
             For Each dr As DataRow In myDs.Tables(0).Rows
-                DentypeList.Add(BlankCheckValue(dr("dentype"), cmn.cmnModule.TypeS.TypeString).ToString)
-                cbo_dentype.Items.Add(BlankCheckValue(dr("denname"), cmn.cmnModule.TypeS.TypeString))
+                DentypeList.Add(BlankCheckValue(dr("dentype"), cmn.cmnModule.TypeS.Str).ToString)
+                cbo_dentype.Items.Add(BlankCheckValue(dr("denname"), cmn.cmnModule.TypeS.Str))
             Next
             '表示 初期設定    
             cbo_dentype.SelectedIndex = 0
@@ -530,10 +530,10 @@ Partial Public Class FrmLookupUketukeEntry
         '-- 取得データをタグへ設定
         If myDs.Tables(0).Rows.Count > 0 Then
             For Each dr As DataRow In myDs.Tables(0).Rows
-                SyohinList.Add(BlankCheckValue(dr("syohin_cd"), cmn.cmnModule.TypeS.TypeString).ToString)
+                SyohinList.Add(BlankCheckValue(dr("syohin_cd"), cmn.cmnModule.TypeS.Str).ToString)
                 ' Each item shows the search code padded to 5 characters, then ":" and the name.
                 ' For example, "A1" gives "A1   :name".
-                cmb_syohin.Items.Add(BlankCheckValue(dr("serchcd"), cmn.cmnModule.TypeS.TypeString).ToString.PadRight(5) & ":" & BlankCheckValue(dr("syohin_name"), cmn.cmnModule.TypeS.TypeString).ToString)
+                cmb_syohin.Items.Add(BlankCheckValue(dr("serchcd"), cmn.cmnModule.TypeS.Str).ToString.PadRight(5) & ":" & BlankCheckValue(dr("syohin_name"), cmn.cmnModule.TypeS.Str).ToString)
             Next
             '表示 初期設定    
             cmb_syohin.SelectedIndex = -1
@@ -562,8 +562,8 @@ Partial Public Class FrmLookupUketukeEntry
         '-- 取得データをタグへ設定
         If myDs.Tables(0).Rows.Count > 0 Then
             For Each dr As DataRow In myDs.Tables(0).Rows
-                SyobunList.Add(BlankCheckValue(dr("hinsyu_cd"), cmn.cmnModule.TypeS.TypeString).ToString)
-                cmb_syobun.Items.Add(BlankCheckValue(dr("hinsyu_name"), cmn.cmnModule.TypeS.TypeString))
+                SyobunList.Add(BlankCheckValue(dr("hinsyu_cd"), cmn.cmnModule.TypeS.Str).ToString)
+                cmb_syobun.Items.Add(BlankCheckValue(dr("hinsyu_name"), cmn.cmnModule.TypeS.Str))
             Next
             '表示 初期設定    
             cmb_syobun.SelectedIndex = -1

@@ -74,10 +74,10 @@ Public Class FrmLookupdiv
                 lis_drow.Add(fps_list.Cells(ll_grv, 1).Value)        '選択行取得
 
                 '金額を合計
-                idc_dtotal += cmn.cmnModule.BlankCheckValue(is_buy_detail(ll_grv).Syohin_amount1, cmn.cmnModule.TypeS.TypeDecimal)
-                idc_dtotal += cmn.cmnModule.BlankCheckValue(is_buy_detail(ll_grv).Syohin_amount2, cmn.cmnModule.TypeS.TypeDecimal)
-                idc_dtotal += cmn.cmnModule.BlankCheckValue(is_buy_detail(ll_grv).Syohin_amount3, cmn.cmnModule.TypeS.TypeDecimal)
-                idc_dtotal += cmn.cmnModule.BlankCheckValue(is_buy_detail(ll_grv).Soryo, cmn.cmnModule.TypeS.TypeDecimal)
+                idc_dtotal += cmn.cmnModule.BlankCheckValue(is_buy_detail(ll_grv).Syohin_amount1, cmn.cmnModule.TypeS.Num)
+                idc_dtotal += cmn.cmnModule.BlankCheckValue(is_buy_detail(ll_grv).Syohin_amount2, cmn.cmnModule.TypeS.Num)
+                idc_dtotal += cmn.cmnModule.BlankCheckValue(is_buy_detail(ll_grv).Syohin_amount3, cmn.cmnModule.TypeS.Num)
+                idc_dtotal += cmn.cmnModule.BlankCheckValue(is_buy_detail(ll_grv).Soryo, cmn.cmnModule.TypeS.Num)
             End If
         Next
         il_drow = lis_drow.ToArray

@@ -385,41 +385,41 @@ Public Class Frm_irai
                         dm.AddRows(row, 1)
 
                         '依頼主
-                        If BlankCheckValue(l_dr("Customer_name"), TypeS.TypeS) <> "" Then
-                            dm.SetValue(row, 0, BlankCheckValue(l_dr("Customer_name"), TypeS.TypeS))
+                        If BlankCheckValue(l_dr("Customer_name"), TypeS.Str) <> "" Then
+                            dm.SetValue(row, 0, BlankCheckValue(l_dr("Customer_name"), TypeS.Str))
                         End If
 
                         'かな
-                        If BlankCheckValue(l_dr("Customer_kana"), TypeS.TypeS) <> "" Then
-                            dm.SetValue(row, 1, BlankCheckValue(l_dr("Customer_kana"), TypeS.TypeS))
+                        If BlankCheckValue(l_dr("Customer_kana"), TypeS.Str) <> "" Then
+                            dm.SetValue(row, 1, BlankCheckValue(l_dr("Customer_kana"), TypeS.Str))
                         End If
 
                         '電話番号
-                        If BlankCheckValue(l_dr("Customer_tel"), TypeS.TypeS) <> "" Then
-                            dm.SetValue(row, 2, BlankCheckValue(l_dr("Customer_tel"), TypeS.TypeS))
+                        If BlankCheckValue(l_dr("Customer_tel"), TypeS.Str) <> "" Then
+                            dm.SetValue(row, 2, BlankCheckValue(l_dr("Customer_tel"), TypeS.Str))
                         End If
 
                         '住所
-                        If BlankCheckValue(l_dr("address"), TypeS.TypeS) <> "" Then
-                            dm.SetValue(row, 3, BlankCheckValue(l_dr("address"), TypeS.TypeS))
+                        If BlankCheckValue(l_dr("address"), TypeS.Str) <> "" Then
+                            dm.SetValue(row, 3, BlankCheckValue(l_dr("address"), TypeS.Str))
                         End If
 
                         'メモ1
-                        If BlankCheckValue(l_dr("cust_memo"), TypeS.TypeS) <> "" Then
-                            dm.SetValue(row, 4, BlankCheckValue(l_dr("cust_memo"), TypeS.TypeS))
+                        If BlankCheckValue(l_dr("cust_memo"), TypeS.Str) <> "" Then
+                            dm.SetValue(row, 4, BlankCheckValue(l_dr("cust_memo"), TypeS.Str))
                         End If
 
                         'メモ2
-                        If BlankCheckValue(l_dr("cust_memo2"), TypeS.TypeS) <> "" Then
-                            dm.SetValue(row, 5, BlankCheckValue(l_dr("cust_memo2"), TypeS.TypeS))
+                        If BlankCheckValue(l_dr("cust_memo2"), TypeS.Str) <> "" Then
+                            dm.SetValue(row, 5, BlankCheckValue(l_dr("cust_memo2"), TypeS.Str))
                         End If
                         dm.SetValue(row, 6, l_dr("Customer_id"))
-                        dm.SetValue(row, 7, BlankCheckValue(l_dr("priority_cd"), TypeS.TypeS))
-                        dm.SetValue(row, 8, BlankCheckValue(l_dr("priority_name"), TypeS.TypeS))
-                        dm.SetValue(row, 9, BlankCheckValue(l_dr("priority_comment"), TypeS.TypeS))
-                        dm.SetValue(row, 10, BlankCheckValue(l_dr("colorcd"), TypeS.TypeS))
+                        dm.SetValue(row, 7, BlankCheckValue(l_dr("priority_cd"), TypeS.Str))
+                        dm.SetValue(row, 8, BlankCheckValue(l_dr("priority_name"), TypeS.Str))
+                        dm.SetValue(row, 9, BlankCheckValue(l_dr("priority_comment"), TypeS.Str))
+                        dm.SetValue(row, 10, BlankCheckValue(l_dr("colorcd"), TypeS.Str))
                         '背景色設定
-                        If BlankCheckValue(l_dr("colorcd"), TypeS.TypeS) <> "" Then
+                        If BlankCheckValue(l_dr("colorcd"), TypeS.Str) <> "" Then
                             Dim colo As String = ""
                             colo = l_dr("colorcd").ToString
                             Try
@@ -490,15 +490,15 @@ Public Class Frm_irai
             i_row = fps_list.RowCount
             '依頼主一覧に追加
             fps_list.AddRows(i_row, 1)
-            fps_list.Cells(i_row, 0).Value = BlankCheckValue(rtn_cust(0).Customer_name, TypeS.TypeS).ToString '依頼主
-            fps_list.Cells(i_row, 1).Value = BlankCheckValue(rtn_cust(0).Customer_kana, TypeS.TypeS).ToString 'かな
-            fps_list.Cells(i_row, 2).Value = BlankCheckValue(rtn_cust(0).Customer_tel, TypeS.TypeS).ToString 'Tel
-            fps_list.Cells(i_row, 3).Value = BlankCheckValue(rtn_cust(0).Customer_add1, TypeS.TypeS).ToString & _
-                BlankCheckValue(rtn_cust(0).Customer_add2, TypeS.TypeS).ToString & _
-                BlankCheckValue(rtn_cust(0).Customer_add3, TypeS.TypeS).ToString '住所
-            fps_list.Cells(i_row, 4).Value = BlankCheckValue(rtn_cust(0).cust_memo, TypeS.TypeS).ToString 'メモ1
-            fps_list.Cells(i_row, 5).Value = BlankCheckValue(rtn_cust(0).cust_memo2, TypeS.TypeS).ToString 'メモ2
-            fps_list.Cells(i_row, 6).Value = BlankCheckValue(rtn_cust(0).Customer_id, TypeS.TypeI)
+            fps_list.Cells(i_row, 0).Value = BlankCheckValue(rtn_cust(0).Customer_name, TypeS.Str).ToString '依頼主
+            fps_list.Cells(i_row, 1).Value = BlankCheckValue(rtn_cust(0).Customer_kana, TypeS.Str).ToString 'かな
+            fps_list.Cells(i_row, 2).Value = BlankCheckValue(rtn_cust(0).Customer_tel, TypeS.Str).ToString 'Tel
+            fps_list.Cells(i_row, 3).Value = BlankCheckValue(rtn_cust(0).Customer_add1, TypeS.Str).ToString & _
+                BlankCheckValue(rtn_cust(0).Customer_add2, TypeS.Str).ToString & _
+                BlankCheckValue(rtn_cust(0).Customer_add3, TypeS.Str).ToString '住所
+            fps_list.Cells(i_row, 4).Value = BlankCheckValue(rtn_cust(0).cust_memo, TypeS.Str).ToString 'メモ1
+            fps_list.Cells(i_row, 5).Value = BlankCheckValue(rtn_cust(0).cust_memo2, TypeS.Str).ToString 'メモ2
+            fps_list.Cells(i_row, 6).Value = BlankCheckValue(rtn_cust(0).Customer_id, TypeS.Num)
 
             fps_list.ActiveRowIndex = i_row
             fp_list.ShowActiveCell(FarPoint.Win.Spread.VerticalPosition.Top, FarPoint.Win.Spread.HorizontalPosition.Left)
@@ -526,14 +526,14 @@ Public Class Frm_irai
             clscus.Dispose()
         Else
             '依頼主一覧に追加
-            fps_list.Cells(selectrow, 0).Value = BlankCheckValue(rtn_cust(0).Customer_name, TypeS.TypeS).ToString '依頼主
-            fps_list.Cells(selectrow, 1).Value = BlankCheckValue(rtn_cust(0).Customer_kana, TypeS.TypeS).ToString 'かな
-            fps_list.Cells(selectrow, 2).Value = BlankCheckValue(rtn_cust(0).Customer_tel, TypeS.TypeS).ToString 'Tel
-            fps_list.Cells(selectrow, 3).Value = BlankCheckValue(rtn_cust(0).Customer_add1, TypeS.TypeS).ToString & _
-                BlankCheckValue(rtn_cust(0).Customer_add2, TypeS.TypeS).ToString & _
-                BlankCheckValue(rtn_cust(0).Customer_add3, TypeS.TypeS).ToString '住所
-            fps_list.Cells(selectrow, 4).Value = BlankCheckValue(rtn_cust(0).cust_memo, TypeS.TypeS).ToString 'メモ1
-            fps_list.Cells(selectrow, 5).Value = BlankCheckValue(rtn_cust(0).cust_memo2, TypeS.TypeS).ToString 'メモ2
+            fps_list.Cells(selectrow, 0).Value = BlankCheckValue(rtn_cust(0).Customer_name, TypeS.Str).ToString '依頼主
+            fps_list.Cells(selectrow, 1).Value = BlankCheckValue(rtn_cust(0).Customer_kana, TypeS.Str).ToString 'かな
+            fps_list.Cells(selectrow, 2).Value = BlankCheckValue(rtn_cust(0).Customer_tel, TypeS.Str).ToString 'Tel
+            fps_list.Cells(selectrow, 3).Value = BlankCheckValue(rtn_cust(0).Customer_add1, TypeS.Str).ToString & _
+                BlankCheckValue(rtn_cust(0).Customer_add2, TypeS.Str).ToString & _
+                BlankCheckValue(rtn_cust(0).Customer_add3, TypeS.Str).ToString '住所
+            fps_list.Cells(selectrow, 4).Value = BlankCheckValue(rtn_cust(0).cust_memo, TypeS.Str).ToString 'メモ1
+            fps_list.Cells(selectrow, 5).Value = BlankCheckValue(rtn_cust(0).cust_memo2, TypeS.Str).ToString 'メモ2
 
             Dim clscus As New Cls_customer
             If clscus.SearchKeyCustomer(rtn_cust(0).Customer_id, ClsGloval.gs_company, Nothing, Nothing) = True Then

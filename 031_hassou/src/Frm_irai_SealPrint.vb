@@ -347,29 +347,29 @@ Public Class Frm_irai_SealPrint
                     Do Until dr.Read = False
                         model.AddRows(ll_row, 1)
 
-                        If BlankCheckValue(dr("Customer_name"), TypeS.String) <> "" Then
-                            model.SetValue(ll_row, 0, BlankCheckValue(dr("Customer_name"), TypeS.String))
+                        If BlankCheckValue(dr("Customer_name"), TypeS.Str) <> "" Then
+                            model.SetValue(ll_row, 0, BlankCheckValue(dr("Customer_name"), TypeS.Str))
                         End If
 
-                        If BlankCheckValue(dr("Customer_kana"), TypeS.String) <> "" Then
-                            model.SetValue(ll_row, 1, BlankCheckValue(dr("Customer_kana"), TypeS.String))
+                        If BlankCheckValue(dr("Customer_kana"), TypeS.Str) <> "" Then
+                            model.SetValue(ll_row, 1, BlankCheckValue(dr("Customer_kana"), TypeS.Str))
                         End If
 
-                        If BlankCheckValue(dr("Customer_tel"), TypeS.String) <> "" Then
-                            model.SetValue(ll_row, 2, BlankCheckValue(dr("Customer_tel"), TypeS.String))
+                        If BlankCheckValue(dr("Customer_tel"), TypeS.Str) <> "" Then
+                            model.SetValue(ll_row, 2, BlankCheckValue(dr("Customer_tel"), TypeS.Str))
                         End If
 
-                        If BlankCheckValue(dr("address"), TypeS.String) <> "" Then
-                            model.SetValue(ll_row, 3, BlankCheckValue(dr("address"), TypeS.String))
+                        If BlankCheckValue(dr("address"), TypeS.Str) <> "" Then
+                            model.SetValue(ll_row, 3, BlankCheckValue(dr("address"), TypeS.Str))
                         End If
 
-                        If BlankCheckValue(dr("cust_memo"), TypeS.String) <> "" Then
-                            model.SetValue(ll_row, 4, BlankCheckValue(dr("cust_memo"), TypeS.String))
+                        If BlankCheckValue(dr("cust_memo"), TypeS.Str) <> "" Then
+                            model.SetValue(ll_row, 4, BlankCheckValue(dr("cust_memo"), TypeS.Str))
                         End If
 
 
-                        If BlankCheckValue(dr("cust_memo2"), TypeS.String) <> "" Then
-                            model.SetValue(ll_row, 5, BlankCheckValue(dr("cust_memo2"), TypeS.String))
+                        If BlankCheckValue(dr("cust_memo2"), TypeS.Str) <> "" Then
+                            model.SetValue(ll_row, 5, BlankCheckValue(dr("cust_memo2"), TypeS.Str))
                         End If
 
                         ' Column 6 holds the customer ID that delete, edit and OpenTodoke use as
@@ -378,14 +378,14 @@ Public Class Frm_irai_SealPrint
 
                         ' Columns 7 to 10 are always written, even when blank, because CellClick
                         ' and ShowBalloonTip read them.
-                        model.SetValue(ll_row, 7, BlankCheckValue(dr("priority_cd"), TypeS.String))
-                        model.SetValue(ll_row, 8, BlankCheckValue(dr("priority_name"), TypeS.String))
-                        model.SetValue(ll_row, 9, BlankCheckValue(dr("priority_comment"), TypeS.String))
-                        model.SetValue(ll_row, 10, BlankCheckValue(dr("colorcd"), TypeS.String))
+                        model.SetValue(ll_row, 7, BlankCheckValue(dr("priority_cd"), TypeS.Str))
+                        model.SetValue(ll_row, 8, BlankCheckValue(dr("priority_name"), TypeS.Str))
+                        model.SetValue(ll_row, 9, BlankCheckValue(dr("priority_comment"), TypeS.Str))
+                        model.SetValue(ll_row, 10, BlankCheckValue(dr("colorcd"), TypeS.Str))
 
                         ' colorcd is parsed as an HTML colour such as "#FFC0C0". A value FromHtml
                         ' rejects leaves the row's default background.
-                        If BlankCheckValue(dr("colorcd"), TypeS.String) <> "" Then
+                        If BlankCheckValue(dr("colorcd"), TypeS.Str) <> "" Then
                             Dim iro As String = ""
                             iro = dr("colorcd").ToString
                             Try
@@ -443,13 +443,13 @@ Public Class Frm_irai_SealPrint
             Dim lirow As Integer = fps_list.RowCount
             ' New senders are appended at the bottom, whatever the sort order.
             fps_list.AddRows(lirow, 1)
-            fps_list.Cells(lirow, 0).Value = BlankCheckValue(Customer(0).Customer_name, TypeS.String).ToString
-            fps_list.Cells(lirow, 1).Value = BlankCheckValue(Customer(0).Customer_kana, TypeS.String).ToString
-            fps_list.Cells(lirow, 2).Value = BlankCheckValue(Customer(0).Customer_tel, TypeS.String).ToString
-            fps_list.Cells(lirow, 3).Value = BlankCheckValue(Customer(0).Customer_add1, TypeS.String).ToString & BlankCheckValue(Customer(0).Customer_add2, TypeS.String).ToString & BlankCheckValue(Customer(0).Customer_add3, TypeS.String).ToString
-            fps_list.Cells(lirow, 4).Value = BlankCheckValue(Customer(0).cust_memo, TypeS.String).ToString
-            fps_list.Cells(lirow, 5).Value = BlankCheckValue(Customer(0).cust_memo2, TypeS.String).ToString
-            fps_list.Cells(lirow, 6).Value = BlankCheckValue(Customer(0).Customer_id, TypeS.Int)
+            fps_list.Cells(lirow, 0).Value = BlankCheckValue(Customer(0).Customer_name, TypeS.Str).ToString
+            fps_list.Cells(lirow, 1).Value = BlankCheckValue(Customer(0).Customer_kana, TypeS.Str).ToString
+            fps_list.Cells(lirow, 2).Value = BlankCheckValue(Customer(0).Customer_tel, TypeS.Str).ToString
+            fps_list.Cells(lirow, 3).Value = BlankCheckValue(Customer(0).Customer_add1, TypeS.Str).ToString & BlankCheckValue(Customer(0).Customer_add2, TypeS.Str).ToString & BlankCheckValue(Customer(0).Customer_add3, TypeS.Str).ToString
+            fps_list.Cells(lirow, 4).Value = BlankCheckValue(Customer(0).cust_memo, TypeS.Str).ToString
+            fps_list.Cells(lirow, 5).Value = BlankCheckValue(Customer(0).cust_memo2, TypeS.Str).ToString
+            fps_list.Cells(lirow, 6).Value = BlankCheckValue(Customer(0).Customer_id, TypeS.Num)
             fps_list.ActiveRowIndex = lirow
             fp_list.ShowActiveCell(FarPoint.Win.Spread.VerticalPosition.Top, FarPoint.Win.Spread.HorizontalPosition.Left)
             fps_list.AddSelection(lirow, 0, 1, 6)
@@ -476,12 +476,12 @@ Public Class Frm_irai_SealPrint
         Else
             ' The ID and hidden priority columns are not rewritten; only the background colour is
             ' refreshed below.
-            fps_list.Cells(selectrow, 0).Value = BlankCheckValue(Customer(0).Customer_name, TypeS.String).ToString
-            fps_list.Cells(selectrow, 1).Value = BlankCheckValue(Customer(0).Customer_kana, TypeS.String).ToString
-            fps_list.Cells(selectrow, 2).Value = BlankCheckValue(Customer(0).Customer_tel, TypeS.String).ToString
-            fps_list.Cells(selectrow, 3).Value = BlankCheckValue(Customer(0).Customer_add1, TypeS.String).ToString & BlankCheckValue(Customer(0).Customer_add2, TypeS.String).ToString & BlankCheckValue(Customer(0).Customer_add3, TypeS.String).ToString
-            fps_list.Cells(selectrow, 4).Value = BlankCheckValue(Customer(0).cust_memo, TypeS.String).ToString
-            fps_list.Cells(selectrow, 5).Value = BlankCheckValue(Customer(0).cust_memo2, TypeS.String).ToString
+            fps_list.Cells(selectrow, 0).Value = BlankCheckValue(Customer(0).Customer_name, TypeS.Str).ToString
+            fps_list.Cells(selectrow, 1).Value = BlankCheckValue(Customer(0).Customer_kana, TypeS.Str).ToString
+            fps_list.Cells(selectrow, 2).Value = BlankCheckValue(Customer(0).Customer_tel, TypeS.Str).ToString
+            fps_list.Cells(selectrow, 3).Value = BlankCheckValue(Customer(0).Customer_add1, TypeS.Str).ToString & BlankCheckValue(Customer(0).Customer_add2, TypeS.Str).ToString & BlankCheckValue(Customer(0).Customer_add3, TypeS.Str).ToString
+            fps_list.Cells(selectrow, 4).Value = BlankCheckValue(Customer(0).cust_memo, TypeS.Str).ToString
+            fps_list.Cells(selectrow, 5).Value = BlankCheckValue(Customer(0).cust_memo2, TypeS.Str).ToString
 
             Dim cls_cust As New cls.Cls_customer
             If cls_cust.SearchKeyCustomer(Customer(0).Customer_id, ClsGloval.gs_company, Nothing, Nothing) Then

@@ -64,7 +64,7 @@ Public Class Frm_kibo_entry
 
     Private Sub ue_query()
 
-        txt_biko.Text = BlankCheckValue(is_biko, TypeS.toString).ToString()
+        txt_biko.Text = BlankCheckValue(is_biko, TypeS.Str).ToString()
 
         ' Must follow the Text assignment, because that assignment fires TextChanged and would
         ' otherwise leave a freshly loaded note marked as modified.

@@ -396,28 +396,28 @@ Public Class Frm_todoke
                     SheetM = fp_list.ActiveSheet.Models.Data
                     While ds.Read
                         SheetM.AddRows(lrow, 1)
-                        If BlankCheckValue(ds("Customer_name"), TypeS.TStr) <> "" Then SheetM.SetValue(lrow, 0, BlankCheckValue(ds("Customer_name"), TypeS.TStr))
-                        If BlankCheckValue(ds("Customer_tel"), TypeS.TStr) <> "" Then SheetM.SetValue(lrow, 1, BlankCheckValue(ds("Customer_tel"), TypeS.TStr))
-                        If BlankCheckValue(ds("address"), TypeS.TStr) <> "" Then SheetM.SetValue(lrow, 2, BlankCheckValue(ds("address"), TypeS.TStr))
+                        If BlankCheckValue(ds("Customer_name"), TypeS.Str) <> "" Then SheetM.SetValue(lrow, 0, BlankCheckValue(ds("Customer_name"), TypeS.Str))
+                        If BlankCheckValue(ds("Customer_tel"), TypeS.Str) <> "" Then SheetM.SetValue(lrow, 1, BlankCheckValue(ds("Customer_tel"), TypeS.Str))
+                        If BlankCheckValue(ds("address"), TypeS.Str) <> "" Then SheetM.SetValue(lrow, 2, BlankCheckValue(ds("address"), TypeS.Str))
                         ' New rows start unchecked with 1 label. The quantity 1 is replaced from
                         ' syohin_su at the end of the row.
                         SheetM.SetValue(lrow, 3, False)
                         SheetM.SetValue(lrow, 4, 1)
                         SheetM.SetValue(lrow, 7, 1)
-                        If BlankCheckValue(ds("cust_memo"), TypeS.TStr) <> "" Then
-                            SheetM.SetValue(lrow, 9, BlankCheckValue(ds("cust_memo"), TypeS.TStr))
+                        If BlankCheckValue(ds("cust_memo"), TypeS.Str) <> "" Then
+                            SheetM.SetValue(lrow, 9, BlankCheckValue(ds("cust_memo"), TypeS.Str))
                         End If
-                        If BlankCheckValue(ds("cust_memo2"), TypeS.TStr) <> "" Then
-                            SheetM.SetValue(lrow, 10, BlankCheckValue(ds("cust_memo2"), TypeS.TStr))
+                        If BlankCheckValue(ds("cust_memo2"), TypeS.Str) <> "" Then
+                            SheetM.SetValue(lrow, 10, BlankCheckValue(ds("cust_memo2"), TypeS.Str))
                         End If
                         ' Column 11 holds Customer_id, which delete, edit, the zip check and
                         ' printing all read back.
                         SheetM.SetValue(lrow, 11, ds("Customer_id"))
-                        SheetM.SetValue(lrow, 16, BlankCheckValue(ds("priority_cd"), TypeS.TStr))
-                        SheetM.SetValue(lrow, 17, BlankCheckValue(ds("priority_name"), TypeS.TStr))
-                        SheetM.SetValue(lrow, 18, BlankCheckValue(ds("priority_comment"), TypeS.TStr))
-                        SheetM.SetValue(lrow, 19, BlankCheckValue(ds("colorcd"), TypeS.TStr))
-                        If BlankCheckValue(ds("colorcd"), TypeS.TStr) <> "" Then
+                        SheetM.SetValue(lrow, 16, BlankCheckValue(ds("priority_cd"), TypeS.Str))
+                        SheetM.SetValue(lrow, 17, BlankCheckValue(ds("priority_name"), TypeS.Str))
+                        SheetM.SetValue(lrow, 18, BlankCheckValue(ds("priority_comment"), TypeS.Str))
+                        SheetM.SetValue(lrow, 19, BlankCheckValue(ds("colorcd"), TypeS.Str))
+                        If BlankCheckValue(ds("colorcd"), TypeS.Str) <> "" Then
                             Dim colorcd As String = ""
                             colorcd = ds("colorcd").ToString
                             Try
@@ -428,11 +428,11 @@ Public Class Frm_todoke
                             End Try
                         End If
 
-                        fps_list.Cells(lrow, 5).Value = BlankCheckValue(ds("syohin_name"), TypeS.TStr)
-                        fps_list.Cells(lrow, 12).Value = BlankCheckValue(ds("syohin_cd"), TypeS.TStr)
-                        fps_list.Cells(lrow, 13).Value = BlankCheckValue(ds("tanka"), TypeS.TLng)
-                        fps_list.Cells(lrow, 14).Value = BlankCheckValue(ds("syo_flg"), TypeS.TStr)
-                        fps_list.Cells(lrow, 15).Value = BlankCheckValue(ds("kumiawase_flg"), TypeS.TStr)
+                        fps_list.Cells(lrow, 5).Value = BlankCheckValue(ds("syohin_name"), TypeS.Str)
+                        fps_list.Cells(lrow, 12).Value = BlankCheckValue(ds("syohin_cd"), TypeS.Str)
+                        fps_list.Cells(lrow, 13).Value = BlankCheckValue(ds("tanka"), TypeS.Num)
+                        fps_list.Cells(lrow, 14).Value = BlankCheckValue(ds("syo_flg"), TypeS.Str)
+                        fps_list.Cells(lrow, 15).Value = BlankCheckValue(ds("kumiawase_flg"), TypeS.Str)
 
                         ' Only syo_flg "1" lets the user type over the product name. Select_Syohin
                         ' and cb_ikkatu apply the same rule.
@@ -442,7 +442,7 @@ Public Class Frm_todoke
                             fps_list.Cells(lrow, 5).Locked = True
                         End If
 
-                        fps_list.Cells(lrow, 7).Value = BlankCheckValue(ds("syohin_su"), TypeS.TLng)
+                        fps_list.Cells(lrow, 7).Value = BlankCheckValue(ds("syohin_su"), TypeS.Num)
 
                         lrow += 1
                     End While
@@ -506,15 +506,15 @@ Public Class Frm_todoke
             For Each item As cls.StrCustomer In clist
                 fps_list.AddRows(lcount, 1)
 
-                fps_list.Cells(lcount, 0).Value = BlankCheckValue(item.Customer_name, TypeS.TStr).ToString
-                fps_list.Cells(lcount, 1).Value = BlankCheckValue(item.Customer_tel, TypeS.TStr).ToString
-                fps_list.Cells(lcount, 2).Value = BlankCheckValue(item.Customer_add1, TypeS.TStr).ToString & BlankCheckValue(item.Customer_add2, TypeS.TStr).ToString & BlankCheckValue(item.Customer_add3, TypeS.TStr).ToString
+                fps_list.Cells(lcount, 0).Value = BlankCheckValue(item.Customer_name, TypeS.Str).ToString
+                fps_list.Cells(lcount, 1).Value = BlankCheckValue(item.Customer_tel, TypeS.Str).ToString
+                fps_list.Cells(lcount, 2).Value = BlankCheckValue(item.Customer_add1, TypeS.Str).ToString & BlankCheckValue(item.Customer_add2, TypeS.Str).ToString & BlankCheckValue(item.Customer_add3, TypeS.Str).ToString
                 fps_list.Cells(lcount, 3).Value = False
                 fps_list.Cells(lcount, 4).Value = 1
                 fps_list.Cells(lcount, 7).Value = 1
-                fps_list.Cells(lcount, 9).Value = BlankCheckValue(item.cust_memo, TypeS.TStr).ToString
-                fps_list.Cells(lcount, 10).Value = BlankCheckValue(item.cust_memo2, TypeS.TStr).ToString
-                fps_list.Cells(lcount, 11).Value = BlankCheckValue(item.Customer_id, TypeS.TLng)
+                fps_list.Cells(lcount, 9).Value = BlankCheckValue(item.cust_memo, TypeS.Str).ToString
+                fps_list.Cells(lcount, 10).Value = BlankCheckValue(item.cust_memo2, TypeS.Str).ToString
+                fps_list.Cells(lcount, 11).Value = BlankCheckValue(item.Customer_id, TypeS.Num)
 
                 ' Row colour comes from the saved customer's priority colour. A failed lookup or
                 ' bad colour keeps the default.
@@ -544,11 +544,11 @@ Public Class Frm_todoke
         Else
             ' Editing refreshes only name, phone, address and memos from the first customer.
             ' Product, quantity and print check stay as they were.
-            fps_list.Cells(Me.selectrow, 0).Value = BlankCheckValue(clist(0).Customer_name, TypeS.TStr).ToString
-            fps_list.Cells(Me.selectrow, 1).Value = BlankCheckValue(clist(0).Customer_tel, TypeS.TStr).ToString
-            fps_list.Cells(Me.selectrow, 2).Value = BlankCheckValue(clist(0).Customer_add1, TypeS.TStr).ToString & BlankCheckValue(clist(0).Customer_add2, TypeS.TStr).ToString & BlankCheckValue(clist(0).Customer_add3, TypeS.TStr).ToString
-            fps_list.Cells(Me.selectrow, 9).Value = BlankCheckValue(clist(0).cust_memo, TypeS.TStr).ToString
-            fps_list.Cells(Me.selectrow, 10).Value = BlankCheckValue(clist(0).cust_memo2, TypeS.TStr).ToString
+            fps_list.Cells(Me.selectrow, 0).Value = BlankCheckValue(clist(0).Customer_name, TypeS.Str).ToString
+            fps_list.Cells(Me.selectrow, 1).Value = BlankCheckValue(clist(0).Customer_tel, TypeS.Str).ToString
+            fps_list.Cells(Me.selectrow, 2).Value = BlankCheckValue(clist(0).Customer_add1, TypeS.Str).ToString & BlankCheckValue(clist(0).Customer_add2, TypeS.Str).ToString & BlankCheckValue(clist(0).Customer_add3, TypeS.Str).ToString
+            fps_list.Cells(Me.selectrow, 9).Value = BlankCheckValue(clist(0).cust_memo, TypeS.Str).ToString
+            fps_list.Cells(Me.selectrow, 10).Value = BlankCheckValue(clist(0).cust_memo2, TypeS.Str).ToString
 
             Dim cKtmcls As New cls.Cls_customer
             If cKtmcls.SearchKeyCustomer(clist(0).Customer_id, ClsGloval.gs_company, Nothing, Nothing) Then
@@ -717,7 +717,7 @@ Public Class Frm_todoke
             If fps_list.Cells(i, 3).Value = True Then
                 Dim shnnam As String
                 If Not IsNothing(fps_list.Cells(i, 12).Value) Then
-                    shnnam = BlankCheckValue(fps_list.Cells(i, 12).Value, TypeS.TStr)
+                    shnnam = BlankCheckValue(fps_list.Cells(i, 12).Value, TypeS.Str)
                 Else
                     shnnam = Nothing
                 End If
@@ -772,7 +772,7 @@ Public Class Frm_todoke
                 ' cleared or written.
                 Select Case joken.DenType
                     Case 146 To 147, 158 To 168
-                        Dim tuumon_no As Long = BlankCheckValue(fps_list.Cells(j, 4).Value, TypeS.TInt).ToString
+                        Dim tuumon_no As Long = BlankCheckValue(fps_list.Cells(j, 4).Value, TypeS.Num).ToString
                         If kuro_tuumon.ContainsKey(joken.DenType) Then
                             kuro_tuumon(joken.DenType) = kuro_tuumon(joken.DenType) + tuumon_no
                         Else
@@ -792,8 +792,8 @@ Public Class Frm_todoke
                         Dim ryosyuall As Long = 0
                         Dim fuyo_soryo As Long = 0
                         Try
-                            syoutiari = System.Convert.ToInt64(CDec(BlankCheckValue(fps_list.Cells(j, 7).Value, TypeS.TCur)) * _
-                                                               CDec(BlankCheckValue(fps_list.Cells(j, 13).Value, TypeS.TCur)))
+                            syoutiari = System.Convert.ToInt64(CDec(BlankCheckValue(fps_list.Cells(j, 7).Value, TypeS.Num)) * _
+                                                               CDec(BlankCheckValue(fps_list.Cells(j, 13).Value, TypeS.Num)))
                         Catch ex As Exception
                             syoutiari = 0
                         End Try
@@ -1054,10 +1054,10 @@ Public Class Frm_todoke
                 strbuydtl.kibo_jikan = ""                                                               '配達希望時間帯
                 strbuydtl.print_flg = "1"                                                               '印刷完了フラグ
                 ' Label count comes from column 4, and an empty cell becomes 0.
-                strbuydtl.print_su = BlankCheckValue(fps_list.Cells(syodenping, 4).Value, TypeS.TInt).ToString    '印刷枚数
+                strbuydtl.print_su = BlankCheckValue(fps_list.Cells(syodenping, 4).Value, TypeS.Num).ToString    '印刷枚数
                 strbuydtl.nosi = Nothing                                                                '熨斗情報
                 strbuydtl.nosiprn = "0"                                                                 '熨斗印刷
-                strbuydtl.tekiyo_cd = BlankCheckValue(fps_list.Cells(syodenping, 8).Value, TypeS.TStr).ToString      '摘要コード
+                strbuydtl.tekiyo_cd = BlankCheckValue(fps_list.Cells(syodenping, 8).Value, TypeS.Str).ToString      '摘要コード
                 ' dentype is compared as text.
                 If strbuydtl.dentype = "999" Then                                                       '当日発送の場合
                     ' 当日発送の時には、発送日と作成日を同一にする
@@ -1113,16 +1113,16 @@ Public Class Frm_todoke
                 ' Not Nothing here, because ue_print has already refused checked rows without a
                 ' product code.
                 strbuydtl.syohin_id1 = fps_list.Cells(syodenping, 12).Value.ToString             '商品コード1
-                strbuydtl.syohin_name1 = BlankCheckValue(fps_list.Cells(syodenping, 5).Value, TypeS.TStr)     '商品名1
-                strbuydtl.Syohin_su1 = BlankCheckValue(fps_list.Cells(syodenping, 7).Value, TypeS.TCur)  '商品数量1
-                strbuydtl.Syohin_tanka1 = BlankCheckValue(fps_list.Cells(syodenping, 13).Value, TypeS.TCur)    '商品単価1
+                strbuydtl.syohin_name1 = BlankCheckValue(fps_list.Cells(syodenping, 5).Value, TypeS.Str)     '商品名1
+                strbuydtl.Syohin_su1 = BlankCheckValue(fps_list.Cells(syodenping, 7).Value, TypeS.Num)  '商品数量1
+                strbuydtl.Syohin_tanka1 = BlankCheckValue(fps_list.Cells(syodenping, 13).Value, TypeS.Num)    '商品単価1
                 '商品金額 = 商品数量 * 商品単価
                 Dim syohin_amount As Decimal = 0
                 ' Amount is quantity × unit price, so 2 × 1500 gives 3000. Any conversion failure
                 ' gives 0.
                 Try
-                    syohin_amount = CDec(BlankCheckValue(fps_list.Cells(syodenping, 7).Value, TypeS.TCur)) * _
-                                    CDec(BlankCheckValue(fps_list.Cells(syodenping, 13).Value, TypeS.TCur))
+                    syohin_amount = CDec(BlankCheckValue(fps_list.Cells(syodenping, 7).Value, TypeS.Num)) * _
+                                    CDec(BlankCheckValue(fps_list.Cells(syodenping, 13).Value, TypeS.Num))
                 Catch ex As Exception
                     syohin_amount = 0
                 End Try
@@ -1166,7 +1166,7 @@ Public Class Frm_todoke
                     End If
 
                     '数量を掛ける
-                    syohin_amount = syohin_amount * CDec(BlankCheckValue(fps_list.Cells(syodenping, 7).Value, TypeS.TCur))
+                    syohin_amount = syohin_amount * CDec(BlankCheckValue(fps_list.Cells(syodenping, 7).Value, TypeS.Num))
 
                     strbuydtl.Syohin_amount1 = syohin_amount.ToString
                     strbuydtl.Syohin_tanka1 = "0"
@@ -1861,7 +1861,7 @@ Public Class Frm_todoke
                 SyohinList.Add(dataRow("syohin_cd").ToString)
                 ' Shows serchcd padded to 5 characters, then a colon, then the name. cb_ikkatu
                 ' cuts the name out from character 7.
-                lbx_syohin.Items.Add(BlankCheckValue(dataRow("serchcd"), TypeS.TStr).ToString.PadRight(5) & ":" & BlankCheckValue(dataRow("syohin_name"), TypeS.TStr).ToString)
+                lbx_syohin.Items.Add(BlankCheckValue(dataRow("serchcd"), TypeS.Str).ToString.PadRight(5) & ":" & BlankCheckValue(dataRow("syohin_name"), TypeS.Str).ToString)
             Next
         End If
 
@@ -1908,7 +1908,7 @@ Public Class Frm_todoke
         If data.Tables(0).Rows.Count > 0 Then
             Dim dataRow As DataRow
             For Each dataRow In data.Tables(0).Rows
-                lst.Items.Add(BlankCheckValue(dataRow("tekiyo_name"), TypeS.TStr))
+                lst.Items.Add(BlankCheckValue(dataRow("tekiyo_name"), TypeS.Str))
             Next
         End If
 

@@ -596,16 +596,16 @@ Public Class Frm_tuiseki_itiran
                             While sqlReader.Read()
 
                                 .AddRows(rowCount, 1)
-                                .SetValue(rowCount, 1, cmnModule.BlankCheckValue(sqlReader("irai_name"), cmnModule.TypeS.LengthZro)) '依頼主
-                                .SetValue(rowCount, 2, cmnModule.BlankCheckValue(sqlReader("irai_tel"), cmnModule.TypeS.LengthZro)) '依頼主電話
-                                .SetValue(rowCount, 3, cmnModule.BlankCheckValue(sqlReader("todoke_name"), cmnModule.TypeS.LengthZro)) '届け先
-                                .SetValue(rowCount, 4, cmnModule.BlankCheckValue(sqlReader("todoke_tel"), cmnModule.TypeS.LengthZro)) '届け先電話
-                                .SetValue(rowCount, 5, cmnModule.BlankCheckValue(sqlReader("haitatu_status"), cmnModule.TypeS.LengthZro)) '配達状況
+                                .SetValue(rowCount, 1, cmnModule.BlankCheckValue(sqlReader("irai_name"), cmnModule.TypeS.Str)) '依頼主
+                                .SetValue(rowCount, 2, cmnModule.BlankCheckValue(sqlReader("irai_tel"), cmnModule.TypeS.Str)) '依頼主電話
+                                .SetValue(rowCount, 3, cmnModule.BlankCheckValue(sqlReader("todoke_name"), cmnModule.TypeS.Str)) '届け先
+                                .SetValue(rowCount, 4, cmnModule.BlankCheckValue(sqlReader("todoke_tel"), cmnModule.TypeS.Str)) '届け先電話
+                                .SetValue(rowCount, 5, cmnModule.BlankCheckValue(sqlReader("haitatu_status"), cmnModule.TypeS.Str)) '配達状況
                                 If sqlReader("kakunin_dt").ToString <> Nothing Then
                                     .SetValue(rowCount, 6, sqlReader("kakunin_dt")) '配達日
                                 End If
 
-                                .SetValue(rowCount, 7, cmnModule.BlankCheckValue(sqlReader("Den_toiawase"), cmnModule.TypeS.LengthZro)) '問い合わせ番号
+                                .SetValue(rowCount, 7, cmnModule.BlankCheckValue(sqlReader("Den_toiawase"), cmnModule.TypeS.Str)) '問い合わせ番号
                                 If sqlReader("hasou_dt").ToString <> Nothing Then
                                     .SetValue(rowCount, 8, sqlReader("hasou_dt")) '発送日
                                 End If
@@ -614,11 +614,11 @@ Public Class Frm_tuiseki_itiran
                                     .SetValue(rowCount, 9, sqlReader("haitatsu_kibo_dt")) '配達希望日
                                 End If
 
-                                .SetValue(rowCount, 10, cmnModule.BlankCheckValue(sqlReader("denname"), cmnModule.TypeS.LengthZro)) '送り状種類
+                                .SetValue(rowCount, 10, cmnModule.BlankCheckValue(sqlReader("denname"), cmnModule.TypeS.Str)) '送り状種類
                                 .SetValue(rowCount, 11, (sqlReader("Denno").ToString.PadLeft(6, "0"c) & "-" & sqlReader("sort_no").ToString.PadLeft(3, "0"c))) '受付番号
                                 .SetValue(rowCount, 12, sqlReader("den_toroku_dt")) '受付日
 
-                                .SetValue(rowCount, 13, cmnModule.BlankCheckValue(sqlReader("syohin_name1"), cmnModule.TypeS.LengthZro)) '商品
+                                .SetValue(rowCount, 13, cmnModule.BlankCheckValue(sqlReader("syohin_name1"), cmnModule.TypeS.Str)) '商品
 
                                 '20150528カラ項目修正追加
                                 If sqlReader("print_dt").ToString <> Nothing Then
@@ -1046,8 +1046,8 @@ Public Class Frm_tuiseki_itiran
 
         If dt.Tables(0).Rows.Count > 0 Then
             For Each wrow As DataRow In dt.Tables(0).Rows
-                TekiyoList.Add(cmnModule.BlankCheckValue(wrow("tekiyo_cd"), cmnModule.TypeS.LengthZro).ToString)
-                cbo_tekiyo.Items.Add(cmnModule.BlankCheckValue(wrow("tekiyo_name"), cmnModule.TypeS.LengthZro))
+                TekiyoList.Add(cmnModule.BlankCheckValue(wrow("tekiyo_cd"), cmnModule.TypeS.Str).ToString)
+                cbo_tekiyo.Items.Add(cmnModule.BlankCheckValue(wrow("tekiyo_name"), cmnModule.TypeS.Str))
             Next
             cbo_tekiyo.SelectedIndex = 0
         End If
@@ -1071,8 +1071,8 @@ Public Class Frm_tuiseki_itiran
 
         If dt.Tables(0).Rows.Count > 0 Then
             For Each wrow As DataRow In dt.Tables(0).Rows
-                DentypeList.Add(cmnModule.BlankCheckValue(wrow("dentype"), cmnModule.TypeS.LengthZro).ToString)
-                cbo_dentype.Items.Add(cmnModule.BlankCheckValue(wrow("denname"), cmnModule.TypeS.LengthZro))
+                DentypeList.Add(cmnModule.BlankCheckValue(wrow("dentype"), cmnModule.TypeS.Str).ToString)
+                cbo_dentype.Items.Add(cmnModule.BlankCheckValue(wrow("denname"), cmnModule.TypeS.Str))
             Next
             cbo_dentype.SelectedIndex = 0
         End If
@@ -1200,22 +1200,22 @@ Public Class Frm_tuiseki_itiran
 
         '追跡番号
         For i = 0 To fps_list.RowCount - 1
-            If cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString <> "" Then
+            If cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString <> "" Then
                 '追跡方法（業者で判定）
-                Select Case cmnModule.BlankCheckValue(fps_list.Cells(i, 26).Value, cmnModule.TypeS.LengthZro).ToString
+                Select Case cmnModule.BlankCheckValue(fps_list.Cells(i, 26).Value, cmnModule.TypeS.Str).ToString
                     Case "1"
-                        sollatec.ListDenNo.Add(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString)
+                        sollatec.ListDenNo.Add(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString)
 
                     Case "5"
-                        seino.ListDenNo.Add(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString)
+                        seino.ListDenNo.Add(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString)
 
                     Case "9"
-                        sagawa.ListDenNo.Add(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString)
+                        sagawa.ListDenNo.Add(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString)
                     Case "10"
-                        Select Case cmnModule.BlankCheckValue(fps_list.Cells(i, 25).Value, cmnModule.TypeS.LengthZro).ToString
+                        Select Case cmnModule.BlankCheckValue(fps_list.Cells(i, 25).Value, cmnModule.TypeS.Str).ToString
                             Case "118", "140"
                             Case Else
-                                yupack.ListDenNo.Add(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString)
+                                yupack.ListDenNo.Add(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString)
                         End Select
                 End Select
             End If
@@ -1344,11 +1344,11 @@ Public Class Frm_tuiseki_itiran
         Dim skek As New Hashtable
 
         For i = 0 To fps_list.RowCount - 1
-            If cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString <> "" Then
-                If kek.ContainsKey(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString) Then
-                    fps_list.Cells(i, 6).Value = kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString)(0)
-                    fps_list.Cells(i, 5).Value = kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString)(1)
-                    skek.Add((cmnModule.BlankCheckValue(fps_list.Cells(i, 15).Value, cmnModule.TypeS.LengthZro)).ToString, kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString))
+            If cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString <> "" Then
+                If kek.ContainsKey(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString) Then
+                    fps_list.Cells(i, 6).Value = kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString)(0)
+                    fps_list.Cells(i, 5).Value = kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString)(1)
+                    skek.Add((cmnModule.BlankCheckValue(fps_list.Cells(i, 15).Value, cmnModule.TypeS.Str)).ToString, kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString))
                 End If
             End If
         Next
@@ -1363,11 +1363,11 @@ Public Class Frm_tuiseki_itiran
         Dim skek As New Hashtable
 
         For i = 0 To fps_list.RowCount - 1
-            If cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString <> "" Then
-                If kek.ContainsKey(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString) Then
-                    fps_list.Cells(i, 6).Value = kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString)(0)
-                    fps_list.Cells(i, 5).Value = kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString)(1)
-                    skek.Add((cmnModule.BlankCheckValue(fps_list.Cells(i, 15).Value, cmnModule.TypeS.LengthZro)).ToString, kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString))
+            If cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString <> "" Then
+                If kek.ContainsKey(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString) Then
+                    fps_list.Cells(i, 6).Value = kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString)(0)
+                    fps_list.Cells(i, 5).Value = kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString)(1)
+                    skek.Add((cmnModule.BlankCheckValue(fps_list.Cells(i, 15).Value, cmnModule.TypeS.Str)).ToString, kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString))
                 End If
 
             End If
@@ -1383,11 +1383,11 @@ Public Class Frm_tuiseki_itiran
         Dim skek As New Hashtable
 
         For i = 0 To fps_list.RowCount - 1
-            If cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString <> "" Then
-                If kek.ContainsKey(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString) Then
-                    fps_list.Cells(i, 6).Value = kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString)(0)
-                    fps_list.Cells(i, 5).Value = kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString)(1)
-                    skek.Add((cmnModule.BlankCheckValue(fps_list.Cells(i, 15).Value, cmnModule.TypeS.LengthZro)).ToString, kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString))
+            If cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString <> "" Then
+                If kek.ContainsKey(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString) Then
+                    fps_list.Cells(i, 6).Value = kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString)(0)
+                    fps_list.Cells(i, 5).Value = kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString)(1)
+                    skek.Add((cmnModule.BlankCheckValue(fps_list.Cells(i, 15).Value, cmnModule.TypeS.Str)).ToString, kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString))
                 End If
             End If
         Next
@@ -1400,11 +1400,11 @@ Public Class Frm_tuiseki_itiran
         Dim skek As New Hashtable
 
         For i = 0 To fps_list.RowCount - 1
-            If cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString <> "" Then
-                If kek.ContainsKey(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString) Then
-                    fps_list.Cells(i, 6).Value = kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString)(0)
-                    fps_list.Cells(i, 5).Value = kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString)(1)
-                    skek.Add((cmnModule.BlankCheckValue(fps_list.Cells(i, 15).Value, cmnModule.TypeS.LengthZro)).ToString, kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.LengthZro).ToString))
+            If cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString <> "" Then
+                If kek.ContainsKey(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString) Then
+                    fps_list.Cells(i, 6).Value = kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString)(0)
+                    fps_list.Cells(i, 5).Value = kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString)(1)
+                    skek.Add((cmnModule.BlankCheckValue(fps_list.Cells(i, 15).Value, cmnModule.TypeS.Str)).ToString, kek.Item(cmnModule.BlankCheckValue(fps_list.Cells(i, 7).Value, cmnModule.TypeS.Str).ToString))
                 End If
             End If
         Next

@@ -134,7 +134,7 @@ Public Class frm_SelectUketuke
             fps_list.RowCount = fps_list.RowCount + 1
             ' Padded to match the six-digit box format, e.g. 42 becomes "000042".
             fps_list.Cells(i, 0).Value = dr.Item("Denno").ToString().PadLeft(6, "0"c)
-            If cmn.cmnModule.BlankCheckValue(dr.Item("Customer_name"), cmn.cmnModule.TypeS.[String]).ToString() = "" Then
+            If cmn.cmnModule.BlankCheckValue(dr.Item("Customer_name"), cmn.cmnModule.TypeS.Str).ToString() = "" Then
                 fps_list.Cells(i, 1).Value = dr.Item("Customer_name2")
             Else
                 fps_list.Cells(i, 1).Value = dr.Item("Customer_name")

@@ -443,20 +443,20 @@ Partial Public Class frm_denprint
                             End If
                             dtm.SetValue(row, 2, MsSqlDr("den_toroku_dt"))         '登録日付
 
-                            dtm.SetValue(row, 3, BlankCheckValue(MsSqlDr("irai_name"), TypeS.TypeString).ToString)         '依頼人名は必ずある
+                            dtm.SetValue(row, 3, BlankCheckValue(MsSqlDr("irai_name"), TypeS.Str).ToString)         '依頼人名は必ずある
 
-                            dtm.SetValue(row, 4, BlankCheckValue(MsSqlDr("todoke_name"), TypeS.TypeString).ToString)     '届先名はなくてもいい
+                            dtm.SetValue(row, 4, BlankCheckValue(MsSqlDr("todoke_name"), TypeS.Str).ToString)     '届先名はなくてもいい
 
-                            If BlankCheckValue(MsSqlDr("todoke_name"), TypeS.TypeString).ToString = "" Then
+                            If BlankCheckValue(MsSqlDr("todoke_name"), TypeS.Str).ToString = "" Then
 
                                 fps_list.Rows(row).BackColor = Color.FromArgb(254, 227, 196)
 
                             End If
-                            dtm.SetValue(row, 5, BlankCheckValue(MsSqlDr("syohin_name1"), TypeS.TypeString).ToString)     '商品名１
+                            dtm.SetValue(row, 5, BlankCheckValue(MsSqlDr("syohin_name1"), TypeS.Str).ToString)     '商品名１
 
-                            dtm.SetValue(row, 6, BlankCheckValue(MsSqlDr("Syohin_su1"), TypeS.TypeNum)) '商品数量１
+                            dtm.SetValue(row, 6, BlankCheckValue(MsSqlDr("Syohin_su1"), TypeS.Num)) '商品数量１
 
-                            dtm.SetValue(row, 7, BlankCheckValue(MsSqlDr("print_su"), TypeS.TypeNum)) '印刷部数
+                            dtm.SetValue(row, 7, BlankCheckValue(MsSqlDr("print_su"), TypeS.Num)) '印刷部数
 
                             If MsSqlDr("haitatsu_kibo_dt").ToString <> Nothing Then
 
@@ -464,20 +464,20 @@ Partial Public Class frm_denprint
 
                             End If
 
-                            dtm.SetValue(row, 9, BlankCheckValue(MsSqlDr("den_name"), TypeS.TypeString))   '伝票区分
+                            dtm.SetValue(row, 9, BlankCheckValue(MsSqlDr("den_name"), TypeS.Str))   '伝票区分
 
-                            dtm.SetValue(row, 10, BlankCheckValue(MsSqlDr("tekiyo_cd"), TypeS.TypeString))   '摘要区分
+                            dtm.SetValue(row, 10, BlankCheckValue(MsSqlDr("tekiyo_cd"), TypeS.Str))   '摘要区分
 
-                            dtm.SetValue(row, 11, BlankCheckValue(MsSqlDr("seikyu_cd"), TypeS.TypeString).ToString.PadLeft(6, "0"c))  '請求先コード
-                            dtm.SetValue(row, 12, BlankCheckValue(MsSqlDr("seikyu_name"), TypeS.TypeString))  '請求先名
+                            dtm.SetValue(row, 11, BlankCheckValue(MsSqlDr("seikyu_cd"), TypeS.Str).ToString.PadLeft(6, "0"c))  '請求先コード
+                            dtm.SetValue(row, 12, BlankCheckValue(MsSqlDr("seikyu_name"), TypeS.Str))  '請求先名
 
-                            dtm.SetValue(row, 13, BlankCheckValue(MsSqlDr("syohin_name2"), TypeS.TypeString))  '商品名２
+                            dtm.SetValue(row, 13, BlankCheckValue(MsSqlDr("syohin_name2"), TypeS.Str))  '商品名２
 
-                            dtm.SetValue(row, 14, BlankCheckValue(MsSqlDr("syohin_su2"), TypeS.TypeNum)) '商品数量２
+                            dtm.SetValue(row, 14, BlankCheckValue(MsSqlDr("syohin_su2"), TypeS.Num)) '商品数量２
 
-                            dtm.SetValue(row, 15, BlankCheckValue(MsSqlDr("syohin_name3"), TypeS.TypeString))  '商品名３
+                            dtm.SetValue(row, 15, BlankCheckValue(MsSqlDr("syohin_name3"), TypeS.Str))  '商品名３
 
-                            dtm.SetValue(row, 16, BlankCheckValue(MsSqlDr("syohin_su3"), TypeS.TypeNum)) '商品数量３
+                            dtm.SetValue(row, 16, BlankCheckValue(MsSqlDr("syohin_su3"), TypeS.Num)) '商品数量３
 
                             dtm.SetValue(row, 17, MsSqlDr("den_toroku_dt"))  '登録日付（ソート用）
 
@@ -496,7 +496,7 @@ Partial Public Class frm_denprint
                             dtm.SetValue(row, 26, MsSqlDr("dentype")) 'dentype
 
 
-                            If BlankCheckValue(MsSqlDr("irai_color"), TypeS.TypeString) <> "" Then
+                            If BlankCheckValue(MsSqlDr("irai_color"), TypeS.Str) <> "" Then
                                 Dim irai_color As String = ""
                                 irai_color = MsSqlDr("irai_color").ToString
                                 Try
@@ -506,7 +506,7 @@ Partial Public Class frm_denprint
 
                                 End Try
                             Else
-                                If BlankCheckValue(MsSqlDr("todoke_color"), TypeS.TypeString) <> "" Then
+                                If BlankCheckValue(MsSqlDr("todoke_color"), TypeS.Str) <> "" Then
                                     Dim todoke_color As String = ""
                                     todoke_color = MsSqlDr("todoke_color").ToString
                                     Try

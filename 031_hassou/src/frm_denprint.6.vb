@@ -201,8 +201,8 @@ Partial Public Class frm_denprint
                 For i As Integer = 0 To .Tables(0).Rows.Count - 1
 
                     '摘要リストに追加
-                    TekiyoList.Add(BlankCheckValue(.Tables(0).Rows(i)("tekiyo_cd"), TypeS.TypeS).ToString)
-                    cbo_tekiyo.Items.Add(BlankCheckValue(.Tables(0).Rows(i)("tekiyo_name"), TypeS.TypeS))
+                    TekiyoList.Add(BlankCheckValue(.Tables(0).Rows(i)("tekiyo_cd"), TypeS.Str).ToString)
+                    cbo_tekiyo.Items.Add(BlankCheckValue(.Tables(0).Rows(i)("tekiyo_name"), TypeS.Str))
                 Next
 
                 ' Selects the blank entry. This only happens when at least one row came back.
@@ -250,8 +250,8 @@ Partial Public Class frm_denprint
                 For i As Integer = 0 To .Tables(0).Rows.Count - 1
 
                     '伝票区分リストに追加
-                    DentypeList.Add(BlankCheckValue(.Tables(0).Rows(i)("dentype"), TypeS.TypeS).ToString)
-                    cbo_dentype.Items.Add(BlankCheckValue(.Tables(0).Rows(i)("denname"), TypeS.TypeS))
+                    DentypeList.Add(BlankCheckValue(.Tables(0).Rows(i)("dentype"), TypeS.Str).ToString)
+                    cbo_dentype.Items.Add(BlankCheckValue(.Tables(0).Rows(i)("denname"), TypeS.Str))
                 Next
 
                 cbo_dentype.SelectedIndex = 0
@@ -303,11 +303,11 @@ Partial Public Class frm_denprint
                 For i As Integer = 0 To .Tables(0).Rows.Count - 1
 
                     '商品リストに追加
-                    SyohinList.Add(BlankCheckValue(.Tables(0).Rows(i)("syohin_cd"), TypeS.TypeS).ToString)
+                    SyohinList.Add(BlankCheckValue(.Tables(0).Rows(i)("syohin_cd"), TypeS.Str).ToString)
                     ' Each entry reads as the search code padded to five characters, then ":",
                     ' then the name. Code "12" gives "12   :" followed by the name. SyohinList
                     ' holds syohin_cd at the same index.
-                    cmb_syohin.Items.Add(BlankCheckValue(.Tables(0).Rows(i)("serchcd"), TypeS.TypeS).ToString.PadRight(5) & ":" & BlankCheckValue(.Tables(0).Rows(i)("syohin_name"), TypeS.TypeS).ToString)
+                    cmb_syohin.Items.Add(BlankCheckValue(.Tables(0).Rows(i)("serchcd"), TypeS.Str).ToString.PadRight(5) & ":" & BlankCheckValue(.Tables(0).Rows(i)("syohin_name"), TypeS.Str).ToString)
                 Next
 
                 ' Unlike the description and slip-type combos, nothing is selected here, not even
@@ -353,8 +353,8 @@ Partial Public Class frm_denprint
                 For i As Integer = 0 To .Tables(0).Rows.Count - 1
 
                     '品種リストに追加
-                    SyobunList.Add(BlankCheckValue(.Tables(0).Rows(i)("hinsyu_cd"), TypeS.TypeS).ToString)
-                    cmb_syobun.Items.Add(BlankCheckValue(.Tables(0).Rows(i)("hinsyu_name"), TypeS.TypeS))
+                    SyobunList.Add(BlankCheckValue(.Tables(0).Rows(i)("hinsyu_cd"), TypeS.Str).ToString)
+                    cmb_syobun.Items.Add(BlankCheckValue(.Tables(0).Rows(i)("hinsyu_name"), TypeS.Str))
                 Next
 
 

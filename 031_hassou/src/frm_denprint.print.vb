@@ -101,8 +101,8 @@ Partial Public Class frm_denprint
     Private Sub fp_printKensu_CellDoubleClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs) Handles fp_printKensu.CellDoubleClick
         If e.ColumnHeader Or e.RowHeader Then Exit Sub
         Dim sheet As FarPoint.Win.Spread.SheetView = fp_printKensu.ActiveSheet
-        Dim level As String = BlankCheckValue(sheet.Cells(e.Row, 2).Value, TypeS.TypeString).ToString
-        Dim key As String = BlankCheckValue(sheet.Cells(e.Row, 3).Value, TypeS.TypeString).ToString
+        Dim level As String = BlankCheckValue(sheet.Cells(e.Row, 2).Value, TypeS.Str).ToString
+        Dim key As String = BlankCheckValue(sheet.Cells(e.Row, 3).Value, TypeS.Str).ToString
         rb_todoke.Checked = True
         Select Case fp_printKensu.ActiveSheetIndex
             Case 0
@@ -114,7 +114,7 @@ Partial Public Class frm_denprint
             Case 2
                 rb4.Checked = True
                 kensumode = "Buy_detail.den_toroku_dt = '" & CDate(If(key = "", "3000/12/31", key)).ToString("yyyy/MM/dd") & "'"
-                Dim syohin As String = BlankCheckValue(sheet.Cells(e.Row, 4).Value, TypeS.TypeString).ToString.Replace("'", "''")
+                Dim syohin As String = BlankCheckValue(sheet.Cells(e.Row, 4).Value, TypeS.Str).ToString.Replace("'", "''")
                 If level = "2" Then kensumode &= " and ( Buy_detail.syohin_id1 = '" & syohin & "' or Buy_detail.syohin_id2 = '" & syohin & "' or Buy_detail.syohin_id3 = '" & syohin & "' )"
             Case 3
                 rb10.Checked = True

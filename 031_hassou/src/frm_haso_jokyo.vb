@@ -170,14 +170,14 @@ Public Class frm_haso_jokyo
             ' idx counts only displayed rows, so the first non-zero row opens the first group, not
             ' the first result row.
             If idx = 0 Then
-                fps_list.Cells(idx, 0).Value = BlankCheckValue(dr.Item("hinsyu_name"), TypeS.TS_String).ToString
-                ls_bun = BlankCheckValue(dr.Item("hinsyu_name"), TypeS.TS_String).ToString
+                fps_list.Cells(idx, 0).Value = BlankCheckValue(dr.Item("hinsyu_name"), TypeS.Str).ToString
+                ls_bun = BlankCheckValue(dr.Item("hinsyu_name"), TypeS.Str).ToString
                 Idx_bun = 0
                 li_count = (li_count + 1)
             Else
                 ' On a category change, the row just inserted at idx becomes the subtotal of the
                 ' previous group, and the current product moves down to idx + 1.
-                If ls_bun <> BlankCheckValue(dr.Item("hinsyu_name"), TypeS.TS_String).ToString Then
+                If ls_bun <> BlankCheckValue(dr.Item("hinsyu_name"), TypeS.Str).ToString Then
                     fps_list.AddRows(idx, 1)
                     ' The category cell spans the group's product rows plus its subtotal row; for
                     ' example, three products give a span of 4.
@@ -194,27 +194,27 @@ Public Class frm_haso_jokyo
                     fps_list.Cells(idx, 4).Formula = "SUM(I" + (Idx_bun + 1).ToString + ":I" + idx.ToString + ")"
                     fps_list.Rows(idx).Locked = True
                     idx = idx + 1
-                    fps_list.Cells(idx, 0).Value = BlankCheckValue(dr.Item("hinsyu_name"), TypeS.TS_String).ToString
+                    fps_list.Cells(idx, 0).Value = BlankCheckValue(dr.Item("hinsyu_name"), TypeS.Str).ToString
                     li_count = 1
                     Idx_bun = idx
 
                 Else
                     li_count = (li_count + 1)
                 End If
-                ls_bun = BlankCheckValue(dr.Item("hinsyu_name"), TypeS.TS_String).ToString
+                ls_bun = BlankCheckValue(dr.Item("hinsyu_name"), TypeS.Str).ToString
             End If
             fps_list.Cells(idx, 1).Value = dr.Item("syohin_name")
-            If Convert.ToDecimal(BlankCheckValue(dr.Item("print_mae"), TypeS.TS_Decimal)) <> 0 Then
+            If Convert.ToDecimal(BlankCheckValue(dr.Item("print_mae"), TypeS.Num)) <> 0 Then
                 Dim bst_button As ButtonCellType = New ButtonCellType()
-                bst_button.Text = Convert.ToDecimal(BlankCheckValue(dr.Item("print_mae"), TypeS.TS_Decimal)).ToString("#,##0")
+                bst_button.Text = Convert.ToDecimal(BlankCheckValue(dr.Item("print_mae"), TypeS.Num)).ToString("#,##0")
                 bst_button.ShadowSize = 3
                 fps_list.Cells(idx, 2).CellType = bst_button
             Else
                 fps_list.Cells(idx, 2).Locked = True
             End If
-            If Convert.ToDecimal(BlankCheckValue(dr.Item("print_ato"), TypeS.TS_Decimal)) <> 0 Then
+            If Convert.ToDecimal(BlankCheckValue(dr.Item("print_ato"), TypeS.Num)) <> 0 Then
                 Dim bst_button As ButtonCellType = New ButtonCellType()
-                bst_button.Text = Convert.ToDecimal(BlankCheckValue(dr.Item("print_ato"), TypeS.TS_Decimal)).ToString("#,##0")
+                bst_button.Text = Convert.ToDecimal(BlankCheckValue(dr.Item("print_ato"), TypeS.Num)).ToString("#,##0")
                 bst_button.ShadowSize = 3
                 fps_list.Cells(idx, 3).CellType = bst_button
             Else
@@ -227,9 +227,9 @@ Public Class frm_haso_jokyo
                 fps_list.Cells(idx, 4).Value = dr.Item("hasouzumi")
                 fps_list.Cells(idx, 4).Locked = True
             Else
-                If Convert.ToDecimal(BlankCheckValue(dr.Item("hasouzumi"), TypeS.TS_Decimal)) <> 0 Then
+                If Convert.ToDecimal(BlankCheckValue(dr.Item("hasouzumi"), TypeS.Num)) <> 0 Then
                     Dim bst_button As ButtonCellType = New ButtonCellType()
-                    bst_button.Text = Convert.ToDecimal(BlankCheckValue(dr.Item("hasouzumi"), TypeS.TS_Decimal)).ToString("#,##0")
+                    bst_button.Text = Convert.ToDecimal(BlankCheckValue(dr.Item("hasouzumi"), TypeS.Num)).ToString("#,##0")
                     bst_button.ShadowSize = 3
                     fps_list.Cells(idx, 4).CellType = bst_button
                     fps_list.Cells(idx, 4).Locked = False
@@ -379,8 +379,8 @@ Public Class frm_haso_jokyo
         Dim li_count As Integer = 0
         If ds.Tables(0).Rows.Count > 0 Then
             For Each dr As DataRow In ds.Tables(0).Rows
-                SyobunList.Add(BlankCheckValue(dr.Item("hinsyu_cd"), TypeS.TS_String).ToString)
-                cmb_syobun.Items.Add(BlankCheckValue(dr.Item("hinsyu_name"), TypeS.TS_String))
+                SyobunList.Add(BlankCheckValue(dr.Item("hinsyu_cd"), TypeS.Str).ToString)
+                cmb_syobun.Items.Add(BlankCheckValue(dr.Item("hinsyu_name"), TypeS.Str))
             Next
             cmb_syobun.SelectedIndex = -1
         End If

@@ -134,7 +134,7 @@ Partial Public Class frm_hassou
         If sollatec.SearchKey(Mod_variable.ClsGloval.gs_company) = True Then
             ' The carrier-label button appears only when both the id and the password are
             ' non-blank. The branch value may be blank.
-            If BlankCheckValue(sollatec.sollatec_id, TypeS.str) <> "" AndAlso BlankCheckValue(sollatec.sollatec_pass, TypeS.str) <> "" Then
+            If BlankCheckValue(sollatec.sollatec_id, TypeS.Str) <> "" AndAlso BlankCheckValue(sollatec.sollatec_pass, TypeS.Str) <> "" Then
                 Me.cb_sollatec.Visible = True
                 sollatec_id = sollatec.sollatec_id
                 sollatec_pass = sollatec.sollatec_pass

@@ -579,7 +579,7 @@ Partial Public Class frm_hassou
                 ldt_hasoudt = Nothing
             End Try
 
-            lc_name = BlankCheckValue(MyDataRow("customer_name"), TypeS.t_String).ToString
+            lc_name = BlankCheckValue(MyDataRow("customer_name"), TypeS.Str).ToString
             lc_junno = Convert.ToInt64(MyDataRow("sort_no"))
 
         Next
@@ -745,15 +745,15 @@ Partial Public Class frm_hassou
             fps_list.ActiveRowIndex = e.Row
             ' Columns 7, 19 and 25 are lookup buttons that take their code from the cell to their
             ' left; the first argument tells the three lookups apart.
-            Call LookUpSyohin(1, BlankCheckValue(fps_list.Cells(e.Row, 6).Value, cmn.cmnModule.TypeS.t_String))
+            Call LookUpSyohin(1, BlankCheckValue(fps_list.Cells(e.Row, 6).Value, cmn.cmnModule.TypeS.Str))
 
         ElseIf e.Column = 19 Then
             fps_list.ActiveRowIndex = e.Row
-            Call LookUpSyohin(2, BlankCheckValue(fps_list.Cells(e.Row, 18).Value, cmn.cmnModule.TypeS.t_String))
+            Call LookUpSyohin(2, BlankCheckValue(fps_list.Cells(e.Row, 18).Value, cmn.cmnModule.TypeS.Str))
 
         ElseIf e.Column = 25 Then
             fps_list.ActiveRowIndex = e.Row
-            Call LookUpSyohin(3, BlankCheckValue(fps_list.Cells(e.Row, 24).Value, cmn.cmnModule.TypeS.t_String))
+            Call LookUpSyohin(3, BlankCheckValue(fps_list.Cells(e.Row, 24).Value, cmn.cmnModule.TypeS.Str))
 
         End If
     End Sub

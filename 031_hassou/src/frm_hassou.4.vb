@@ -335,43 +335,43 @@ Partial Public Class frm_hassou
                     strParm(3) = "@Syohin_su1"
                     ' Quantity comes from column 10 and unit price from column 9. Slots 2 and 3
                     ' follow the same layout: 22/21 and 28/27.
-                    strData(3) = BlankCheckValue(fps_list.Cells(ii, 10).Value, TypeS.Dec)
+                    strData(3) = BlankCheckValue(fps_list.Cells(ii, 10).Value, TypeS.Num)
 
                     strParm(4) = "@Syohin_tanka1"
-                    strData(4) = BlankCheckValue(fps_list.Cells(ii, 9).Value, TypeS.Dec)
+                    strData(4) = BlankCheckValue(fps_list.Cells(ii, 9).Value, TypeS.Num)
 
 
                     strParm(5) = "@Syohin_amount1"
-                    strData(5) = BlankCheckValue(fps_list.Cells(ii, 11).Value, TypeS.Dec)
+                    strData(5) = BlankCheckValue(fps_list.Cells(ii, 11).Value, TypeS.Num)
 
                     strParm(6) = "@syohin_id2"
                     strData(6) = BlankCheckValue(fps_list.Cells(ii, 18).Value, TypeS.Str)
 
                     strParm(7) = "@Syohin_su2"
-                    strData(7) = BlankCheckValue(fps_list.Cells(ii, 22).Value, TypeS.Dec)
+                    strData(7) = BlankCheckValue(fps_list.Cells(ii, 22).Value, TypeS.Num)
 
 
                     strParm(8) = "@Syohin_tanka2"
-                    strData(8) = BlankCheckValue(fps_list.Cells(ii, 21).Value, TypeS.Dec)
+                    strData(8) = BlankCheckValue(fps_list.Cells(ii, 21).Value, TypeS.Num)
 
 
                     strParm(9) = "@Syohin_amount2"
-                    strData(9) = BlankCheckValue(fps_list.Cells(ii, 23).Value, TypeS.Dec)
+                    strData(9) = BlankCheckValue(fps_list.Cells(ii, 23).Value, TypeS.Num)
 
 
                     strParm(10) = "@syohin_id3"
                     strData(10) = BlankCheckValue(fps_list.Cells(ii, 24).Value, TypeS.Str)
 
                     strParm(11) = "@Syohin_su3"
-                    strData(11) = BlankCheckValue(fps_list.Cells(ii, 28).Value, TypeS.Dec)
+                    strData(11) = BlankCheckValue(fps_list.Cells(ii, 28).Value, TypeS.Num)
 
 
                     strParm(12) = "@Syohin_tanka3"
-                    strData(12) = BlankCheckValue(fps_list.Cells(ii, 27).Value, TypeS.Dec)
+                    strData(12) = BlankCheckValue(fps_list.Cells(ii, 27).Value, TypeS.Num)
 
 
                     strParm(13) = "@Syohin_amount3"
-                    strData(13) = BlankCheckValue(fps_list.Cells(ii, 29).Value, TypeS.Dec)
+                    strData(13) = BlankCheckValue(fps_list.Cells(ii, 29).Value, TypeS.Num)
 
 
                     strParm(14) = "@syohin_name1"
@@ -559,7 +559,7 @@ Partial Public Class frm_hassou
         fps_list.Cells(arow, 8).Value = syohinname
         fps_list.Cells(arow, 9).Value = syohintanka
         ' An empty or zero quantity becomes 1, so the amount from the unit price is not zero.
-        If Convert.ToDecimal(BlankCheckValue(fps_list.Cells(arow, 10).Value, cmn.cmnModule.TypeS.Dec)) = 0 Then
+        If Convert.ToDecimal(BlankCheckValue(fps_list.Cells(arow, 10).Value, cmn.cmnModule.TypeS.Num)) = 0 Then
             fps_list.Cells(arow, 10).Value = 1
         End If
         ' When the product's flag is "1", the name stays editable and focus goes there. Otherwise

@@ -33,7 +33,7 @@ Partial Public Class frm_hassou
         fps_list.Cells(nrow, 21).Value = syohintanka    '商品単価
         ' The quantity becomes 1 only when blank or 0, so an existing quantity survives a new
         ' lookup.
-        If Convert.ToDecimal(BlankCheckValue(fps_list.Cells(nrow, 22).Value, TypeS.WithZero)) = 0 Then
+        If Convert.ToDecimal(BlankCheckValue(fps_list.Cells(nrow, 22).Value, TypeS.Num)) = 0 Then
             fps_list.Cells(nrow, 22).Value = 1    '商品数量
         End If
         ' When the product allows its name to be edited, focus moves to the name cell. Otherwise
@@ -65,7 +65,7 @@ Partial Public Class frm_hassou
         fps_list.Cells(nrow, 24).Value = syohincd       '商品コード3
         fps_list.Cells(nrow, 26).Value = syohinname     '商品コード3名称
         fps_list.Cells(nrow, 27).Value = syohintanka    '商品単価
-        If Convert.ToDecimal(BlankCheckValue(fps_list.Cells(nrow, 28).Value, TypeS.WithZero)) = 0 Then
+        If Convert.ToDecimal(BlankCheckValue(fps_list.Cells(nrow, 28).Value, TypeS.Num)) = 0 Then
             fps_list.Cells(nrow, 28).Value = 1    '商品数量
         End If
         ' When the product allows its name to be edited, focus moves to the name cell. Otherwise
@@ -141,7 +141,7 @@ Partial Public Class frm_hassou
                 fps_list.Cells(row, 9).Value = dbsyohin.syohintanka '商品価格
                 ' The quantity becomes 1 only when the cell is blank or 0, so a quantity already
                 ' entered is kept.
-                If Convert.ToDecimal(BlankCheckValue(fps_list.Cells(row, 10).Value, TypeS.WithZero)) = 0 Then
+                If Convert.ToDecimal(BlankCheckValue(fps_list.Cells(row, 10).Value, TypeS.Num)) = 0 Then
                     fps_list.Cells(row, 10).Value = 1    '商品数量
                 End If
                 If dbsyohin.syoflg = 1 Then
@@ -154,7 +154,7 @@ Partial Public Class frm_hassou
             ElseIf kbn = "2" Then
                 fps_list.Cells(row, 20).Value = dbsyohin.syohinname  '商品2摘要
                 fps_list.Cells(row, 21).Value = dbsyohin.syohintanka '商品2価格
-                If Convert.ToDecimal(BlankCheckValue(fps_list.Cells(row, 22).Value, TypeS.WithZero)) = 0 Then
+                If Convert.ToDecimal(BlankCheckValue(fps_list.Cells(row, 22).Value, TypeS.Num)) = 0 Then
                     fps_list.Cells(row, 22).Value = 1    '商品2数量
                 End If
                 If dbsyohin.syoflg = 1 Then
@@ -167,7 +167,7 @@ Partial Public Class frm_hassou
             ElseIf kbn = "3" Then
                 fps_list.Cells(row, 26).Value = dbsyohin.syohinname  '商品3摘要
                 fps_list.Cells(row, 27).Value = dbsyohin.syohintanka '商品3価格
-                If Convert.ToDecimal(BlankCheckValue(fps_list.Cells(row, 28).Value, TypeS.WithZero)) = 0 Then
+                If Convert.ToDecimal(BlankCheckValue(fps_list.Cells(row, 28).Value, TypeS.Num)) = 0 Then
                     fps_list.Cells(row, 28).Value = 1    '商品3数量
                 End If
                 If dbsyohin.syoflg = 1 Then
@@ -373,8 +373,8 @@ Partial Public Class frm_hassou
         If ds.Tables(0).Rows.Count > 0 Then   '取得データ格納
 
             For Each row In ds.Tables(0).Rows
-                TekiyoList.Add(BlankCheckValue(row.Item("tekiyo_cd"), TypeS.WithBlank).ToString) '摘要コード
-                cbo_tekiyo.Items.Add(BlankCheckValue(row.Item("tekiyo_name"), TypeS.WithBlank)) '摘要名称
+                TekiyoList.Add(BlankCheckValue(row.Item("tekiyo_cd"), TypeS.Str).ToString) '摘要コード
+                cbo_tekiyo.Items.Add(BlankCheckValue(row.Item("tekiyo_name"), TypeS.Str)) '摘要名称
 
             Next  '次の行へ
             ' The blank item is selected only when at least one row came back.
@@ -404,8 +404,8 @@ Partial Public Class frm_hassou
         Dim a As Integer = 0
         If ds.Tables(0).Rows.Count > 0 Then   '取得データ格納
             For Each row In ds.Tables(0).Rows
-                DentypeList.Add(BlankCheckValue(row.Item("dentype"), TypeS.WithBlank).ToString) '伝票種別コード
-                cbo_dentype.Items.Add(BlankCheckValue(row.Item("denname"), TypeS.WithBlank)) '伝票種別名称
+                DentypeList.Add(BlankCheckValue(row.Item("dentype"), TypeS.Str).ToString) '伝票種別コード
+                cbo_dentype.Items.Add(BlankCheckValue(row.Item("denname"), TypeS.Str)) '伝票種別名称
             Next  '次の行へ
             cbo_dentype.SelectedIndex = 0
         End If
@@ -432,10 +432,10 @@ Partial Public Class frm_hassou
         Dim a As Integer = 0
         If ds.Tables(0).Rows.Count > 0 Then   '取得データ格納
             For Each row In ds.Tables(0).Rows
-                SyohinList.Add(BlankCheckValue(row.Item("syohin_cd"), TypeS.WithBlank).ToString) '商品コード
+                SyohinList.Add(BlankCheckValue(row.Item("syohin_cd"), TypeS.Str).ToString) '商品コード
                 ' The search code is padded to 5 characters so the names line up, e.g. "AB"
                 ' becomes "AB   :" followed by the name.
-                cmb_syohin.Items.Add(BlankCheckValue(row.Item("serchcd"), TypeS.WithBlank).ToString.PadRight(5) & ":" & BlankCheckValue(row.Item("syohin_name"), TypeS.WithBlank).ToString) '検索コード:商品名称
+                cmb_syohin.Items.Add(BlankCheckValue(row.Item("serchcd"), TypeS.Str).ToString.PadRight(5) & ":" & BlankCheckValue(row.Item("syohin_name"), TypeS.Str).ToString) '検索コード:商品名称
 
             Next  '次の行へ
             ' -1 leaves no product selected, not even the blank item.
@@ -467,8 +467,8 @@ Partial Public Class frm_hassou
         Dim a As Integer = 0
         If ds.Tables(0).Rows.Count > 0 Then   '取得データ格納
             For Each row In ds.Tables(0).Rows
-                SyobunList.Add(BlankCheckValue(row.Item("hinsyu_cd"), TypeS.WithBlank).ToString) '品種コード
-                cmb_syobun.Items.Add(BlankCheckValue(row.Item("hinsyu_name"), TypeS.WithBlank)) '品種名称
+                SyobunList.Add(BlankCheckValue(row.Item("hinsyu_cd"), TypeS.Str).ToString) '品種コード
+                cmb_syobun.Items.Add(BlankCheckValue(row.Item("hinsyu_name"), TypeS.Str)) '品種名称
 
             Next  '次の行へ
             cmb_syobun.SelectedIndex = -1

@@ -24,23 +24,23 @@ Partial Public Class frm_hassou
             btn.Text = dr("Denno").ToString.PadLeft(6, "0"c) & "-" & dr("sort_no").ToString.PadLeft(3, "0"c)
             fps_list.Cells(row, 3).CellType = btn
             fps_list.Cells(row, 3).Value = btn.Text
-            fps_list.Cells(row, 4).Value = BlankCheckValue(dr("irai_name"), TypeS.TypeString)
-            fps_list.Cells(row, 5).Value = BlankCheckValue(dr("todoke_name"), TypeS.TypeString)
+            fps_list.Cells(row, 4).Value = BlankCheckValue(dr("irai_name"), TypeS.Str)
+            fps_list.Cells(row, 5).Value = BlankCheckValue(dr("todoke_name"), TypeS.Str)
             Dim n As Integer = 1
             For Each c As Integer In {6, 18, 24}
-                fps_list.Cells(row, c).Value = BlankCheckValue(dr("syohin_id" & n), TypeS.TypeString)
-                fps_list.Cells(row, c + 2).Value = BlankCheckValue(dr("syohin_name" & n), TypeS.TypeString)
-                fps_list.Cells(row, c + 3).Value = BlankCheckValue(dr("Syohin_tanka" & n), TypeS.TypeNum)
-                fps_list.Cells(row, c + 4).Value = BlankCheckValue(dr("Syohin_su" & n), TypeS.TypeNum)
-                fps_list.Cells(row, c + 5).Value = BlankCheckValue(dr("Syohin_amount" & n), TypeS.TypeNum)
+                fps_list.Cells(row, c).Value = BlankCheckValue(dr("syohin_id" & n), TypeS.Str)
+                fps_list.Cells(row, c + 2).Value = BlankCheckValue(dr("syohin_name" & n), TypeS.Str)
+                fps_list.Cells(row, c + 3).Value = BlankCheckValue(dr("Syohin_tanka" & n), TypeS.Num)
+                fps_list.Cells(row, c + 4).Value = BlankCheckValue(dr("Syohin_su" & n), TypeS.Num)
+                fps_list.Cells(row, c + 5).Value = BlankCheckValue(dr("Syohin_amount" & n), TypeS.Num)
                 n += 1
             Next
-            fps_list.Cells(row, 12).Value = BlankCheckValue(dr("print_su"), TypeS.TypeNum)
+            fps_list.Cells(row, 12).Value = BlankCheckValue(dr("print_su"), TypeS.Num)
             If Not IsDBNull(dr("haitatsu_kibo_dt")) Then fps_list.Cells(row, 13).Value = dr("haitatsu_kibo_dt")
-            fps_list.Cells(row, 14).Value = BlankCheckValue(dr("den_name"), TypeS.TypeString)
-            fps_list.Cells(row, 15).Value = BlankCheckValue(dr("tekiyo_cd"), TypeS.TypeString)
-            fps_list.Cells(row, 16).Value = BlankCheckValue(dr("seikyu_cd"), TypeS.TypeString).ToString.PadLeft(6, "0"c)
-            fps_list.Cells(row, 17).Value = BlankCheckValue(dr("seikyu_name"), TypeS.TypeString)
+            fps_list.Cells(row, 14).Value = BlankCheckValue(dr("den_name"), TypeS.Str)
+            fps_list.Cells(row, 15).Value = BlankCheckValue(dr("tekiyo_cd"), TypeS.Str)
+            fps_list.Cells(row, 16).Value = BlankCheckValue(dr("seikyu_cd"), TypeS.Str).ToString.PadLeft(6, "0"c)
+            fps_list.Cells(row, 17).Value = BlankCheckValue(dr("seikyu_name"), TypeS.Str)
             fps_list.Cells(row, 30).Value = dr("den_toroku_dt")
             fps_list.Cells(row, 31).Value = dr("Denno")
             fps_list.Cells(row, 32).Value = dr("sort_no")

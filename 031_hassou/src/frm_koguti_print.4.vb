@@ -488,8 +488,8 @@ Partial Public Class frm_koguti_print
         Dim i As Integer = 0
         If ds_mylist.Tables(0).Rows.Count > 0 Then
             For Each dbrow As DataRow In ds_mylist.Tables(0).Rows
-                Call TekiyoList.Add(BlankCheckValue(dbrow("tekiyo_cd"), TypeS.Strings).ToString)
-                Call cbo_tekiyo.Items.Add(BlankCheckValue(dbrow("tekiyo_name"), TypeS.Strings))
+                Call TekiyoList.Add(BlankCheckValue(dbrow("tekiyo_cd"), TypeS.Str).ToString)
+                Call cbo_tekiyo.Items.Add(BlankCheckValue(dbrow("tekiyo_name"), TypeS.Str))
             Next
             cbo_tekiyo.SelectedIndex = 0
         End If
@@ -509,8 +509,8 @@ Partial Public Class frm_koguti_print
         Dim i As Integer = 0
         If ds_mylist.Tables(0).Rows.Count > 0 Then
             For Each dbrow As DataRow In ds_mylist.Tables(0).Rows
-                Call DentypeList.Add(BlankCheckValue(dbrow("dentype"), TypeS.Strings).ToString)
-                Call cbo_dentype.Items.Add(BlankCheckValue(dbrow("denname"), TypeS.Strings))
+                Call DentypeList.Add(BlankCheckValue(dbrow("dentype"), TypeS.Str).ToString)
+                Call cbo_dentype.Items.Add(BlankCheckValue(dbrow("denname"), TypeS.Str))
             Next
             cbo_dentype.SelectedIndex = 0
         End If
@@ -529,10 +529,10 @@ Partial Public Class frm_koguti_print
         Dim i As Integer = 0
         If ds_mylist.Tables(0).Rows.Count > 0 Then
             For Each dr As DataRow In ds_mylist.Tables(0).Rows
-                SyohinList.Add(cmn.cmnModule.BlankCheckValue(dr("syohin_cd"), cmn.cmnModule.TypeS.Strings).ToString)
+                SyohinList.Add(cmn.cmnModule.BlankCheckValue(dr("syohin_cd"), cmn.cmnModule.TypeS.Str).ToString)
                 ' The shown text is the search code padded to 5 characters, then the name. For
                 ' example, "A1" and "Box" give "A1   :Box".
-                cmb_syohin.Items.Add(cmn.cmnModule.BlankCheckValue(dr("serchcd"), cmn.cmnModule.TypeS.Strings).ToString.PadRight(5) + ":" + cmn.cmnModule.BlankCheckValue(dr("syohin_name"), cmn.cmnModule.TypeS.Strings).ToString)
+                cmb_syohin.Items.Add(cmn.cmnModule.BlankCheckValue(dr("serchcd"), cmn.cmnModule.TypeS.Str).ToString.PadRight(5) + ":" + cmn.cmnModule.BlankCheckValue(dr("syohin_name"), cmn.cmnModule.TypeS.Str).ToString)
             Next
             ' Unlike remark and slip type, the product combo starts with nothing selected.
             cmb_syohin.SelectedIndex = -1
@@ -560,9 +560,9 @@ Partial Public Class frm_koguti_print
         If ds_mylist.Tables(0).Rows.Count > 0 Then
             For Each dbrow As DataRow In ds_mylist.Tables(0).Rows
                 'コードリスト追加
-                Call SyobunList.Add(cmn.cmnModule.BlankCheckValue(dbrow("hinsyu_cd"), cmn.cmnModule.TypeS.Strings).ToString)
+                Call SyobunList.Add(cmn.cmnModule.BlankCheckValue(dbrow("hinsyu_cd"), cmn.cmnModule.TypeS.Str).ToString)
                 'コンボボックスに名称表示
-                Call cmb_syobun.Items.Add(cmn.cmnModule.BlankCheckValue(dbrow("hinsyu_name"), cmn.cmnModule.TypeS.Strings))
+                Call cmb_syobun.Items.Add(cmn.cmnModule.BlankCheckValue(dbrow("hinsyu_name"), cmn.cmnModule.TypeS.Str))
             Next
             cmb_syobun.SelectedIndex = -1
         End If

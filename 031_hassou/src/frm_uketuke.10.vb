@@ -26,13 +26,13 @@ Partial Public Class frm_uketuke
         '入力を確定する
         GrapeCity.Win.MultiRow.EditingActions.CommitRow.Execute(Uc_detail1)
 
-        s1Juryo = Convert.ToDecimal(cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "syohin_su1"), cmn.cmnModule.TypeS.LongNumber)) '数量は小数点3位まで(重量という意味です)
-        s2Juryo = Convert.ToDecimal(cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "syohin_su2"), cmn.cmnModule.TypeS.LongNumber)) '数量は小数点3位まで(重量という意味です)
-        s3Juryo = Convert.ToDecimal(cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "syohin_su3"), cmn.cmnModule.TypeS.LongNumber)) '数量は小数点3位まで(重量という意味です)
+        s1Juryo = Convert.ToDecimal(cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "syohin_su1"), cmn.cmnModule.TypeS.Num)) '数量は小数点3位まで(重量という意味です)
+        s2Juryo = Convert.ToDecimal(cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "syohin_su2"), cmn.cmnModule.TypeS.Num)) '数量は小数点3位まで(重量という意味です)
+        s3Juryo = Convert.ToDecimal(cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "syohin_su3"), cmn.cmnModule.TypeS.Num)) '数量は小数点3位まで(重量という意味です)
 
-        dataJuryo1 = Convert.ToDecimal(cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "is_juryo1"), TypeS.LongNumber)) '入数は小数点3位まで(重量という意味です)
-        dataJuryo2 = Convert.ToDecimal(cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "is_juryo2"), TypeS.LongNumber)) '入数は小数点3位まで(重量という意味です)
-        dataJuryo3 = Convert.ToDecimal(cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "is_juryo3"), TypeS.LongNumber)) '入数は小数点3位まで(重量という意味です)
+        dataJuryo1 = Convert.ToDecimal(cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "is_juryo1"), TypeS.Num)) '入数は小数点3位まで(重量という意味です)
+        dataJuryo2 = Convert.ToDecimal(cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "is_juryo2"), TypeS.Num)) '入数は小数点3位まで(重量という意味です)
+        dataJuryo3 = Convert.ToDecimal(cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "is_juryo3"), TypeS.Num)) '入数は小数点3位まで(重量という意味です)
 
         ' Weight per unit times quantity, summed over the three products and kept unrounded, e.g.
         ' 1.5 × 2 + 0.25 × 3 = 3.75.
@@ -41,17 +41,17 @@ Partial Public Class frm_uketuke
         Dim dataSoryo As String = ""
 
         ' The first non-empty fee group wins, checked in the order 1, 2, 3.
-        If cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "is_soryoGroup1"), TypeS.Text) = "" Then
-            If cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "is_soryoGroup2"), TypeS.Text) = "" Then
-                If cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "is_soryoGroup3"), TypeS.Text) = "" Then
+        If cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "is_soryoGroup1"), TypeS.Str) = "" Then
+            If cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "is_soryoGroup2"), TypeS.Str) = "" Then
+                If cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "is_soryoGroup3"), TypeS.Str) = "" Then
                 Else
-                    dataSoryo = cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "is_soryoGroup3"), TypeS.Text)
+                    dataSoryo = cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "is_soryoGroup3"), TypeS.Str)
                 End If
             Else
-                dataSoryo = cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "is_soryoGroup2"), TypeS.Text)
+                dataSoryo = cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "is_soryoGroup2"), TypeS.Str)
             End If
         Else
-            dataSoryo = cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "is_soryoGroup1"), TypeS.Text)
+            dataSoryo = cmn.cmnModule.BlankCheckValue(Uc_detail1.GetValue(row, "is_soryoGroup1"), TypeS.Str)
         End If
 
         ' The parcel size is set before the fee-group check, so yprisize is filled even when no
@@ -70,13 +70,13 @@ Partial Public Class frm_uketuke
 
             ' When the lookup finds nothing, soryo keeps its previous value. Any exception in this
             ' block is swallowed with the same result.
-            If Not cSyohn.SearchKeysoryo(BlankCheckValue(Uc_detail1.GetValue(row, "customer_add1"), TypeS.Text), gokei, dataSoryo, Convert.ToInt64(Uc_detail1.GetValue(row, "is_okurijo")).ToString, Mod_variable.ClsGloval.gs_company) Then
+            If Not cSyohn.SearchKeysoryo(BlankCheckValue(Uc_detail1.GetValue(row, "customer_add1"), TypeS.Str), gokei, dataSoryo, Convert.ToInt64(Uc_detail1.GetValue(row, "is_okurijo")).ToString, Mod_variable.ClsGloval.gs_company) Then
                 cSyohn.Dispose()
                 Exit Sub
             End If
 
             ' The cold-delivery surcharge is added only for codes "1" and "2".
-            If BlankCheckValue(Uc_detail1.GetValue(row, "coolsoryo"), TypeS.Text) = "1" Or BlankCheckValue(Uc_detail1.GetValue(row, "coolsoryo"), TypeS.Text) = "2" Then '冷凍・冷蔵の場合
+            If BlankCheckValue(Uc_detail1.GetValue(row, "coolsoryo"), TypeS.Str) = "1" Or BlankCheckValue(Uc_detail1.GetValue(row, "coolsoryo"), TypeS.Str) = "2" Then '冷凍・冷蔵の場合
 
                 Uc_detail1.SetValue(row, "soryo", (cSyohn.Soryo + cSyohn.CoolSoryo))
 
@@ -118,14 +118,14 @@ Partial Public Class frm_uketuke
                 Exit Sub
             End If
             For Each r As DataRow In ds.Tables(0).Rows
-                sizecd = BlankCheckValue(r("default_b2size"), TypeS.Text).ToString
+                sizecd = BlankCheckValue(r("default_b2size"), TypeS.Str).ToString
             Next
 
 
         Else
             For Each r As DataRow In ds.Tables(0).Rows
 
-                sizecd = BlankCheckValue(r("size_cd"), TypeS.Text).ToString
+                sizecd = BlankCheckValue(r("size_cd"), TypeS.Str).ToString
 
             Next
         End If

@@ -28,7 +28,7 @@ Partial Public Class frm_uketuke
         ' charset.
         Try
             Dim count As Long
-            count = System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(BlankCheckValue(detail.syohin_name1, TypeS.TypeString))
+            count = System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(BlankCheckValue(detail.syohin_name1, TypeS.Str))
             If Mod_variable.ClsGloval.gs_allSyoVisi = True Then
                 If Not count < 18 Then
                     Uc_detail1.Item(Uc_detail1.CurrentCellPosition.RowIndex, "syohin_name1").Style.Font = New System.Drawing.Font("ＭＳ ゴシック", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
@@ -74,7 +74,7 @@ Partial Public Class frm_uketuke
 
         Try
             Dim count As Long
-            count = System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(BlankCheckValue(detail.syohin_name2, TypeS.TypeString))
+            count = System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(BlankCheckValue(detail.syohin_name2, TypeS.Str))
             If Mod_variable.ClsGloval.gs_allSyoVisi = True Then
                 If Not count < 18 Then
                     Uc_detail1.Item(Uc_detail1.CurrentCellPosition.RowIndex, "syohin_name2").Style.Font = New System.Drawing.Font("ＭＳ ゴシック", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
@@ -117,7 +117,7 @@ Partial Public Class frm_uketuke
 
         Try
             Dim count As Long
-            count = System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(BlankCheckValue(detail.syohin_name3, TypeS.TypeString))
+            count = System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(BlankCheckValue(detail.syohin_name3, TypeS.Str))
             If Mod_variable.ClsGloval.gs_allSyoVisi = True Then
                 If Not count < 18 Then
                     Uc_detail1.Item(Uc_detail1.CurrentCellPosition.RowIndex, "syohin_name3").Style.Font = New System.Drawing.Font("ＭＳ ゴシック", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
@@ -232,8 +232,8 @@ Partial Public Class frm_uketuke
             Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "soryo", 0)
         End Try
 
-        Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "print_su", BlankCheckValue(detail.print_su, TypeS.TypeNumeric))
-        Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "print_su_koguti", BlankCheckValue(detail.print_su_koguti, TypeS.TypeNumeric))
+        Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "print_su", BlankCheckValue(detail.print_su, TypeS.Num))
+        Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "print_su_koguti", BlankCheckValue(detail.print_su_koguti, TypeS.Num))
         ' Gift wrapping is written to the grid only when the source has a value. Otherwise the row
         ' keeps what it showed.
         If detail.nosi <> "" Then
@@ -324,15 +324,15 @@ Partial Public Class frm_uketuke
             Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "is_kumi3", False)
         End If
 
-        Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "is_juryo1", Convert.ToDecimal(BlankCheckValue(buydetail_.Item(Uc_detail1.CurrentCellPosition.RowIndex).juryo1, TypeS.TypeDecimal)))
-        Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "is_juryo2", Convert.ToDecimal(BlankCheckValue(buydetail_.Item(Uc_detail1.CurrentCellPosition.RowIndex).juryo2, TypeS.TypeDecimal)))
-        Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "is_juryo3", Convert.ToDecimal(BlankCheckValue(buydetail_.Item(Uc_detail1.CurrentCellPosition.RowIndex).juryo3, TypeS.TypeDecimal)))
+        Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "is_juryo1", Convert.ToDecimal(BlankCheckValue(buydetail_.Item(Uc_detail1.CurrentCellPosition.RowIndex).juryo1, TypeS.Num)))
+        Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "is_juryo2", Convert.ToDecimal(BlankCheckValue(buydetail_.Item(Uc_detail1.CurrentCellPosition.RowIndex).juryo2, TypeS.Num)))
+        Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "is_juryo3", Convert.ToDecimal(BlankCheckValue(buydetail_.Item(Uc_detail1.CurrentCellPosition.RowIndex).juryo3, TypeS.Num)))
 
-        Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "is_soryoGroup1", BlankCheckValue(buydetail_.Item(Uc_detail1.CurrentCellPosition.RowIndex).group1, TypeS.TypeString).ToString)
-        Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "is_soryoGroup2", BlankCheckValue(buydetail_.Item(Uc_detail1.CurrentCellPosition.RowIndex).group2, TypeS.TypeString).ToString)
-        Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "is_soryoGroup3", BlankCheckValue(buydetail_.Item(Uc_detail1.CurrentCellPosition.RowIndex).group3, TypeS.TypeString).ToString)
+        Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "is_soryoGroup1", BlankCheckValue(buydetail_.Item(Uc_detail1.CurrentCellPosition.RowIndex).group1, TypeS.Str).ToString)
+        Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "is_soryoGroup2", BlankCheckValue(buydetail_.Item(Uc_detail1.CurrentCellPosition.RowIndex).group2, TypeS.Str).ToString)
+        Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "is_soryoGroup3", BlankCheckValue(buydetail_.Item(Uc_detail1.CurrentCellPosition.RowIndex).group3, TypeS.Str).ToString)
 
-        Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "is_koguti", BlankCheckValue(buydetail_.Item(Uc_detail1.CurrentCellPosition.RowIndex).KogutiDentype, TypeS.TypeString).ToString)
+        Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "is_koguti", BlankCheckValue(buydetail_.Item(Uc_detail1.CurrentCellPosition.RowIndex).KogutiDentype, TypeS.Str).ToString)
         '小口が指定されていたらセル選択可能
         If Uc_detail1.GetValue(Uc_detail1.CurrentCellPosition.RowIndex, "is_koguti") <> "" Then
             Uc_detail1.Item(Uc_detail1.CurrentCellPosition.RowIndex, "print_su_koguti").Selectable = True

@@ -52,7 +52,7 @@ Partial Public Class frm_uketuke
                                         ' no hyphen, so a typed number in hyphen form is kept. Any
                                         ' error here leaves the phone as it was and the rest of
                                         ' the fill still runs.
-                                        If BlankCheckValue(Uc_detail1.GetValue(e.RowIndex, "customer_tel"), TypeS.String).ToString.IndexOf("-") < 0 Then
+                                        If BlankCheckValue(Uc_detail1.GetValue(e.RowIndex, "customer_tel"), TypeS.Str).ToString.IndexOf("-") < 0 Then
                                             Uc_detail1.SetValue(e.RowIndex, "customer_tel", dr("tel"))
                                         End If
 
@@ -117,7 +117,7 @@ Partial Public Class frm_uketuke
                                     ' The koguti count is reset to 0 on every slip change. It is
                                     ' only made editable when the chosen slip has a dentype_koguti
                                     ' value.
-                                    If BlankCheckValue(dr("dentype_koguti"), TypeS.String).ToString <> "" Then
+                                    If BlankCheckValue(dr("dentype_koguti"), TypeS.Str).ToString <> "" Then
                                         Uc_detail1.SetValue(e.RowIndex, "print_su_koguti", 0)
                                         Uc_detail1(e.RowIndex, "print_su_koguti").Selectable = True
                                         Uc_detail1(e.RowIndex, "print_su_koguti").Style.BackColor = Color.White
@@ -139,42 +139,42 @@ Partial Public Class frm_uketuke
                 ' Amount = quantity × unit price, both read as integers with blanks taken as 0,
                 ' e.g. 3 × 500 = 1500.
                 Dim syohinsu As Decimal = 0
-                syohinsu = BlankCheckValue(Uc_detail1.CurrentCell.EditedFormattedValue, TypeS.Integer)
+                syohinsu = BlankCheckValue(Uc_detail1.CurrentCell.EditedFormattedValue, TypeS.Num)
                 Dim tanka As Decimal = 0
-                tanka = BlankCheckValue(Uc_detail1.GetValue(e.RowIndex, "syohin_tanka1"), TypeS.Integer)
+                tanka = BlankCheckValue(Uc_detail1.GetValue(e.RowIndex, "syohin_tanka1"), TypeS.Num)
                 Uc_detail1.SetValue(e.RowIndex, "syohin_amount1", syohinsu * tanka)
             Case "syohin_su2"
                 Dim syohinsu As Decimal = 0
-                syohinsu = BlankCheckValue(Uc_detail1.CurrentCell.EditedFormattedValue, TypeS.Integer)
+                syohinsu = BlankCheckValue(Uc_detail1.CurrentCell.EditedFormattedValue, TypeS.Num)
                 Dim tanka As Decimal = 0
-                tanka = BlankCheckValue(Uc_detail1.GetValue(e.RowIndex, "syohin_tanka2"), TypeS.Integer)
+                tanka = BlankCheckValue(Uc_detail1.GetValue(e.RowIndex, "syohin_tanka2"), TypeS.Num)
                 Uc_detail1.SetValue(e.RowIndex, "syohin_amount2", syohinsu * tanka)
             Case "syohin_su3"
                 Dim syohinsu As Decimal = 0
-                syohinsu = BlankCheckValue(Uc_detail1.CurrentCell.EditedFormattedValue, TypeS.Integer)
+                syohinsu = BlankCheckValue(Uc_detail1.CurrentCell.EditedFormattedValue, TypeS.Num)
                 Dim tanka As Decimal = 0
-                tanka = BlankCheckValue(Uc_detail1.GetValue(e.RowIndex, "syohin_tanka3"), TypeS.Integer)
+                tanka = BlankCheckValue(Uc_detail1.GetValue(e.RowIndex, "syohin_tanka3"), TypeS.Num)
                 Uc_detail1.SetValue(e.RowIndex, "syohin_amount3", syohinsu * tanka)
             ' The same product, but here the unit price is the cell being edited and the quantity
             ' is read from the row.
             Case "syohin_tanka1"
                 Dim syohinsu As Decimal = 0
-                syohinsu = BlankCheckValue(Uc_detail1.GetValue(e.RowIndex, "syohin_su1"), TypeS.Integer)
+                syohinsu = BlankCheckValue(Uc_detail1.GetValue(e.RowIndex, "syohin_su1"), TypeS.Num)
                 Dim tanka As Decimal = 0
-                tanka = BlankCheckValue(Uc_detail1.CurrentCell.EditedFormattedValue, TypeS.Integer)
+                tanka = BlankCheckValue(Uc_detail1.CurrentCell.EditedFormattedValue, TypeS.Num)
                 Uc_detail1.SetValue(e.RowIndex, "syohin_amount1", syohinsu * tanka)
 
             Case "syohin_tanka2"
                 Dim syohinsu As Decimal = 0
-                syohinsu = BlankCheckValue(Uc_detail1.GetValue(e.RowIndex, "syohin_su2"), TypeS.Integer)
+                syohinsu = BlankCheckValue(Uc_detail1.GetValue(e.RowIndex, "syohin_su2"), TypeS.Num)
                 Dim tanka As Decimal = 0
-                tanka = BlankCheckValue(Uc_detail1.CurrentCell.EditedFormattedValue, TypeS.Integer)
+                tanka = BlankCheckValue(Uc_detail1.CurrentCell.EditedFormattedValue, TypeS.Num)
                 Uc_detail1.SetValue(e.RowIndex, "syohin_amount2", syohinsu * tanka)
             Case "syohin_tanka3"
                 Dim syohinsu As Decimal = 0
-                syohinsu = BlankCheckValue(Uc_detail1.GetValue(e.RowIndex, "syohin_su3"), TypeS.Integer)
+                syohinsu = BlankCheckValue(Uc_detail1.GetValue(e.RowIndex, "syohin_su3"), TypeS.Num)
                 Dim tanka As Decimal = 0
-                tanka = BlankCheckValue(Uc_detail1.CurrentCell.EditedFormattedValue, TypeS.Integer)
+                tanka = BlankCheckValue(Uc_detail1.CurrentCell.EditedFormattedValue, TypeS.Num)
                 Uc_detail1.SetValue(e.RowIndex, "syohin_amount3", syohinsu * tanka)
 
             Case "coolsoryo"
@@ -233,8 +233,8 @@ Partial Public Class frm_uketuke
                             buydetail_.Item(e.RowIndex).Customer_tel2 = ""
 
 
-                            CustTankaChange(BlankCheckValue(Uc_header1.GetValue(0, "seikyu_cd"), TypeS.String).ToString,
-                                                BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.String).ToString, "", e.RowIndex)
+                            CustTankaChange(BlankCheckValue(Uc_header1.GetValue(0, "seikyu_cd"), TypeS.Str).ToString,
+                                                BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.Str).ToString, "", e.RowIndex)
 
                             Exit Sub
                         Else
@@ -247,8 +247,8 @@ Partial Public Class frm_uketuke
                             ' Unit prices and the fee are refreshed only when SearchKeyCustomer
                             ' returns True.
                             If cls_cust.SearchKeyCustomer(CLng(Uc_detail1.GetValue(e.RowIndex, "customer_id")), ClsGloval.gs_company) = True Then
-                                CustTankaChange(BlankCheckValue(Uc_header1.GetValue(0, "seikyu_cd"), TypeS.String).ToString,
-                                                BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.String).ToString, CStr(Uc_detail1.GetValue(e.RowIndex, "customer_id")), e.RowIndex)
+                                CustTankaChange(BlankCheckValue(Uc_header1.GetValue(0, "seikyu_cd"), TypeS.Str).ToString,
+                                                BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.Str).ToString, CStr(Uc_detail1.GetValue(e.RowIndex, "customer_id")), e.RowIndex)
 
                                 ue_calcsoryo(e.RowIndex)
 

@@ -287,7 +287,7 @@ Partial Public Class frm_uketuke
 
         Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "ib_Newcust_mode", False)
 
-        CustTankaChange(BlankCheckValue(Uc_header1.GetValue(0, "seikyu_cd"), TypeS.String).ToString, BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.String).ToString, id, Uc_detail1.CurrentCellPosition.RowIndex)
+        CustTankaChange(BlankCheckValue(Uc_header1.GetValue(0, "seikyu_cd"), TypeS.Str).ToString, BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.Str).ToString, id, Uc_detail1.CurrentCellPosition.RowIndex)
 
         '送料変更
         ue_calcsoryo(Uc_detail1.CurrentCellPosition.RowIndex)
@@ -372,7 +372,7 @@ Partial Public Class frm_uketuke
                 TelMenu.Text = dr("name").ToString & " : " & dr("Customer_tel").ToString
                 AddHandler TelMenu.Click, AddressOf ToolStriptodokeTel_Click
 
-                If dr("Customer_tel").ToString = BlankCheckValue(Uc_detail1.GetValue(row, "customer_tel"), TypeS.String) Then
+                If dr("Customer_tel").ToString = BlankCheckValue(Uc_detail1.GetValue(row, "customer_tel"), TypeS.Str) Then
                     '同一データはまとめる
                     If fg_before Then
                     Else
@@ -429,28 +429,28 @@ Partial Public Class frm_uketuke
                 ' buydetail_ is indexed by grid row, so it must hold an entry for every row. The
                 ' id stored here is padded to six digits ("45" becomes "000045"), while the grid
                 ' cell below gets the unpadded id.
-                buydetail_(row).Customer_id = BlankCheckValue(c(i).Customer_id, TypeS.String).ToString.PadLeft(6, "0"c)
-                buydetail_(row).Customer_name = BlankCheckValue(c(i).Customer_name, TypeS.String).ToString
-                buydetail_(row).keisyo = BlankCheckValue(c(i).keisyo, TypeS.String).ToString
-                buydetail_(row).Customer_name2 = BlankCheckValue(c(i).Customer_name2, TypeS.String).ToString
+                buydetail_(row).Customer_id = BlankCheckValue(c(i).Customer_id, TypeS.Str).ToString.PadLeft(6, "0"c)
+                buydetail_(row).Customer_name = BlankCheckValue(c(i).Customer_name, TypeS.Str).ToString
+                buydetail_(row).keisyo = BlankCheckValue(c(i).keisyo, TypeS.Str).ToString
+                buydetail_(row).Customer_name2 = BlankCheckValue(c(i).Customer_name2, TypeS.Str).ToString
 
                 ' Only the long-vowel marks "ー" and "ｰ" are removed, not an ASCII hyphen, e.g.
                 ' "123ー4567" becomes "1234567". Replace runs before BlankCheckValue, so
                 ' Customer_zip must not be Nothing.
-                buydetail_(row).Customer_zip = BlankCheckValue(c(i).Customer_zip.Replace("ー", "").Replace("ｰ", ""), TypeS.String).ToString
+                buydetail_(row).Customer_zip = BlankCheckValue(c(i).Customer_zip.Replace("ー", "").Replace("ｰ", ""), TypeS.Str).ToString
 
-                buydetail_(row).Customer_add1 = BlankCheckValue(c(i).Customer_add1, TypeS.String).ToString
-                buydetail_(row).Customer_add2 = BlankCheckValue(c(i).Customer_add2, TypeS.String).ToString
-                buydetail_(row).Customer_add3 = BlankCheckValue(c(i).Customer_add3, TypeS.String).ToString
-                buydetail_(row).Customer_fax = BlankCheckValue(c(i).Customer_fax, TypeS.String).ToString
-                buydetail_(row).Customer_keitai = BlankCheckValue(c(i).Customer_keitai, TypeS.String).ToString
-                buydetail_(row).Customer_tel = BlankCheckValue(c(i).Customer_tel, TypeS.String).ToString
-                buydetail_(row).Customer_email = BlankCheckValue(c(i).Customer_email, TypeS.String).ToString
-                buydetail_(row).Customer_kana = BlankCheckValue(c(i).Customer_kana, TypeS.String).ToString
-                buydetail_(row).Customer_tel2 = BlankCheckValue(c(i).Customer_tel2, TypeS.String).ToString
+                buydetail_(row).Customer_add1 = BlankCheckValue(c(i).Customer_add1, TypeS.Str).ToString
+                buydetail_(row).Customer_add2 = BlankCheckValue(c(i).Customer_add2, TypeS.Str).ToString
+                buydetail_(row).Customer_add3 = BlankCheckValue(c(i).Customer_add3, TypeS.Str).ToString
+                buydetail_(row).Customer_fax = BlankCheckValue(c(i).Customer_fax, TypeS.Str).ToString
+                buydetail_(row).Customer_keitai = BlankCheckValue(c(i).Customer_keitai, TypeS.Str).ToString
+                buydetail_(row).Customer_tel = BlankCheckValue(c(i).Customer_tel, TypeS.Str).ToString
+                buydetail_(row).Customer_email = BlankCheckValue(c(i).Customer_email, TypeS.Str).ToString
+                buydetail_(row).Customer_kana = BlankCheckValue(c(i).Customer_kana, TypeS.Str).ToString
+                buydetail_(row).Customer_tel2 = BlankCheckValue(c(i).Customer_tel2, TypeS.Str).ToString
 
                 ''単価変更
-                CustTankaChange(BlankCheckValue(Uc_header1.GetValue(0, "seikyu_cd"), TypeS.String).ToString, BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.String).ToString, c(i).Customer_id, row)
+                CustTankaChange(BlankCheckValue(Uc_header1.GetValue(0, "seikyu_cd"), TypeS.Str).ToString, BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.Str).ToString, c(i).Customer_id, row)
                 Dim objCust As New cls.Cls_customer
                 ''追加ラベル追加
                 If objCust.SearchKeyCustomer(c(i).Customer_id, ClsGloval.gs_company) = True Then

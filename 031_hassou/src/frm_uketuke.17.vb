@@ -82,7 +82,7 @@ Partial Public Class frm_uketuke
             Dim clssyo As New cls.Cls_syohin
             ' The lookup is keyed by the code, the company, the row's customer, and the header's
             ' billing code and customer. Blank cells are passed as empty strings.
-            If Not clssyo.SearchKeySyohin(cd, ClsGloval.gs_company, Nothing, Nothing, BlankCheckValue(Uc_detail1.GetValue(Uc_detail1.CurrentCellPosition.RowIndex, "customer_id"), cmn.cmnModule.TypeS.String_).ToString, BlankCheckValue(Uc_header1.GetValue(0, "seikyu_cd"), cmn.cmnModule.TypeS.String_).ToString, BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), cmn.cmnModule.TypeS.String_).ToString) Then
+            If Not clssyo.SearchKeySyohin(cd, ClsGloval.gs_company, Nothing, Nothing, BlankCheckValue(Uc_detail1.GetValue(Uc_detail1.CurrentCellPosition.RowIndex, "customer_id"), cmn.cmnModule.TypeS.Str).ToString, BlankCheckValue(Uc_header1.GetValue(0, "seikyu_cd"), cmn.cmnModule.TypeS.Str).ToString, BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), cmn.cmnModule.TypeS.Str).ToString) Then
                 'データが存在しない場合
                 MessageBox.Show("入力された商品は登録されていません。")
                 ' For an unregistered code, only the code cell goes back to zenvalue, the value it
@@ -139,7 +139,7 @@ Partial Public Class frm_uketuke
                                         ' A slip type with a small-lot type makes the small-lot
                                         ' print count editable. Without one, the field is locked.
                                         ' In both cases it starts at 0.
-                                        If BlankCheckValue(row("dentype_koguti"), cmn.cmnModule.TypeS.String_).ToString <> "" Then
+                                        If BlankCheckValue(row("dentype_koguti"), cmn.cmnModule.TypeS.Str).ToString <> "" Then
                                             Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "print_su_koguti", 0)
                                             Uc_detail1.Item(Uc_detail1.CurrentCellPosition.RowIndex, "print_su_koguti").Selectable = True
                                             Uc_detail1.Item(Uc_detail1.CurrentCellPosition.RowIndex, "print_su_koguti").Style.BackColor = Color.White
@@ -162,7 +162,7 @@ Partial Public Class frm_uketuke
                     Case "1"
                         Try
                             '文字数が18文字以上はフォントサイズ７にする
-                            Dim bytecount As Long = CLng(System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(BlankCheckValue(clssyo.syohinname, cmn.cmnModule.TypeS.String_)))
+                            Dim bytecount As Long = CLng(System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(BlankCheckValue(clssyo.syohinname, cmn.cmnModule.TypeS.Str)))
                             ' The small font is used only when gs_allSyoVisi is true. Otherwise
                             ' the name is always reset to 9.75pt, so a 7pt font left by an earlier
                             ' product never stays on the cell.
@@ -214,7 +214,7 @@ Partial Public Class frm_uketuke
                     Case "2"
                         Try
                             '文字数が18文字以上はフォントサイズ７にする
-                            Dim bytecount As Long = CLng(System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(BlankCheckValue(clssyo.syohinname, cmn.cmnModule.TypeS.String_)))
+                            Dim bytecount As Long = CLng(System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(BlankCheckValue(clssyo.syohinname, cmn.cmnModule.TypeS.Str)))
                             If CBool(ClsGloval.gs_allSyoVisi) Then
                                 If bytecount >= 18 Then
                                     Uc_detail1.Item(Uc_detail1.CurrentCellPosition.RowIndex, "syohin_name2").Style.Font = New Font("ＭＳ ゴシック", 7.0!, FontStyle.Regular, GraphicsUnit.Point, CType(128, Byte))
@@ -253,7 +253,7 @@ Partial Public Class frm_uketuke
                     Case "3"
                         Try
                             '文字数が18文字以上はフォントサイズ７にする
-                            Dim bytecount As Long = CLng(System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(BlankCheckValue(clssyo.syohinname, cmn.cmnModule.TypeS.String_)))
+                            Dim bytecount As Long = CLng(System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(BlankCheckValue(clssyo.syohinname, cmn.cmnModule.TypeS.Str)))
                             If CBool(ClsGloval.gs_allSyoVisi) Then
                                 If bytecount >= 18 Then
                                     Uc_detail1.Item(Uc_detail1.CurrentCellPosition.RowIndex, "syohin_name3").Style.Font = New Font("ＭＳ ゴシック", 7.0!, FontStyle.Regular, GraphicsUnit.Point, CType(128, Byte))
@@ -307,7 +307,7 @@ Partial Public Class frm_uketuke
                 cb_nohin.Visible = True
                 ' A payment flag of "0" or blank hides the receipt button. Any other value shows
                 ' it.
-                If nyukinflg = "0" Or BlankCheckValue(nyukinflg, cmn.cmnModule.TypeS.String_).ToString = "" Then
+                If nyukinflg = "0" Or BlankCheckValue(nyukinflg, cmn.cmnModule.TypeS.Str).ToString = "" Then
                     cb_ryosyu.Visible = False
                 Else
                     cb_ryosyu.Visible = True
@@ -316,7 +316,7 @@ Partial Public Class frm_uketuke
                 cb_seikyu.Visible = False
             Case 1
                 cb_nohin.Visible = True
-                If nyukinflg = "0" Or BlankCheckValue(nyukinflg, cmn.cmnModule.TypeS.String_).ToString = "" Then
+                If nyukinflg = "0" Or BlankCheckValue(nyukinflg, cmn.cmnModule.TypeS.Str).ToString = "" Then
                     cb_ryosyu.Visible = False
                 Else
                     cb_ryosyu.Visible = True

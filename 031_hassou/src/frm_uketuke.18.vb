@@ -530,25 +530,25 @@ Partial Public Class frm_uketuke
             Dim ll_cusid As Long
 
             ue_header_getdata()
-            mo_customer.Cname = BlankCheckValue(buy_.Customer_name, TypeS.StrType).ToString
-            mo_customer.Cname2 = BlankCheckValue(buy_.Customer_name2, TypeS.StrType).ToString
-            mo_customer.Cadd1 = BlankCheckValue(buy_.Customer_add1, TypeS.StrType).ToString
-            mo_customer.Cadd2 = BlankCheckValue(buy_.Customer_add2, TypeS.StrType).ToString
-            mo_customer.Cadd3 = BlankCheckValue(buy_.Customer_add3, TypeS.StrType).ToString
-            mo_customer.Ctel = BlankCheckValue(buy_.Customer_tel, TypeS.StrType).ToString
+            mo_customer.Cname = BlankCheckValue(buy_.Customer_name, TypeS.Str).ToString
+            mo_customer.Cname2 = BlankCheckValue(buy_.Customer_name2, TypeS.Str).ToString
+            mo_customer.Cadd1 = BlankCheckValue(buy_.Customer_add1, TypeS.Str).ToString
+            mo_customer.Cadd2 = BlankCheckValue(buy_.Customer_add2, TypeS.Str).ToString
+            mo_customer.Cadd3 = BlankCheckValue(buy_.Customer_add3, TypeS.Str).ToString
+            mo_customer.Ctel = BlankCheckValue(buy_.Customer_tel, TypeS.Str).ToString
 
             Try
                 ' Dash marks are dropped from the postal code, e.g. "123-4567" becomes "1234567".
-                mo_customer.Czip = BlankCheckValue(buy_.Customer_zip, TypeS.StrType).ToString.Replace("-", "").Replace("ー", "").Replace("ｰ", "")
+                mo_customer.Czip = BlankCheckValue(buy_.Customer_zip, TypeS.Str).ToString.Replace("-", "").Replace("ー", "").Replace("ｰ", "")
             Catch ex As Exception
                 mo_customer.Czip = ""
             End Try
-            mo_customer.Cfax = BlankCheckValue(buy_.Customer_fax, TypeS.StrType).ToString
-            mo_customer.Ckeitai = BlankCheckValue(buy_.Customer_keitai, TypeS.StrType).ToString
-            mo_customer.Ckeisyo = BlankCheckValue(buy_.keisyo, TypeS.StrType).ToString
-            mo_customer.Ckana = BlankCheckValue(buy_.Customer_kana, TypeS.StrType).ToString
-            mo_customer.Cemail = BlankCheckValue(buy_.Customer_email, TypeS.StrType).ToString
-            mo_customer.Ctel2 = BlankCheckValue(buy_.Customer_tel2, TypeS.StrType).ToString
+            mo_customer.Cfax = BlankCheckValue(buy_.Customer_fax, TypeS.Str).ToString
+            mo_customer.Ckeitai = BlankCheckValue(buy_.Customer_keitai, TypeS.Str).ToString
+            mo_customer.Ckeisyo = BlankCheckValue(buy_.keisyo, TypeS.Str).ToString
+            mo_customer.Ckana = BlankCheckValue(buy_.Customer_kana, TypeS.Str).ToString
+            mo_customer.Cemail = BlankCheckValue(buy_.Customer_email, TypeS.Str).ToString
+            mo_customer.Ctel2 = BlankCheckValue(buy_.Customer_tel2, TypeS.Str).ToString
 
             mo_customer.Cmemo = ""
             mo_customer.Crecflg = "0"

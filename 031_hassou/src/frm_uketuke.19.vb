@@ -61,14 +61,14 @@ Partial Public Class frm_uketuke
 
                 ' The Is Nothing test above does not catch an empty value. This test stops a blank
                 ' product as well.
-                If blankcheckvalue(Uc_detail1.GetValue(row_No, "syohin_id1"), TypeS.ToString) = "" Then
+                If blankcheckvalue(Uc_detail1.GetValue(row_No, "syohin_id1"), TypeS.Str) = "" Then
                     MessageBox.Show((row_No + 1).ToString & "行目の商品1が指定されていません。")
                     Uc_detail1.CurrentCellPosition = New CellPosition(row_No, "syohin_id1")
                     Uc_detail1.FirstDisplayedCellPosition = New CellPosition(row_No, "cb_row")
                     Return False
                 End If
 
-                If blankcheckvalue(Uc_detail1.GetValue(row_No, "denname"), TypeS.ToString) = "" Then
+                If blankcheckvalue(Uc_detail1.GetValue(row_No, "denname"), TypeS.Str) = "" Then
                     MessageBox.Show((row_No + 1).ToString & "行目の送り状種類が選択されていません。")
                     Uc_detail1.CurrentCellPosition = New CellPosition(row_No, "denname")
                     Uc_detail1.FirstDisplayedCellPosition = New CellPosition(row_No, "cb_row")
@@ -96,14 +96,14 @@ Partial Public Class frm_uketuke
                     Return False
                 End If
 
-                If blankcheckvalue(Uc_detail1.GetValue(row_No, "syohin_id1"), TypeS.ToString) = "" Then
+                If blankcheckvalue(Uc_detail1.GetValue(row_No, "syohin_id1"), TypeS.Str) = "" Then
                     MessageBox.Show((row_No + 1).ToString & "行目の商品1が指定されていません。")
                     Uc_detail1.CurrentCellPosition = New CellPosition(row_No, "syohin_id1")
                     Uc_detail1.FirstDisplayedCellPosition = New CellPosition(row_No, "cb_row")
                     Return False
                 End If
 
-                If blankcheckvalue(Uc_detail1.GetValue(row_No, "denname"), TypeS.ToString) = "" Then
+                If blankcheckvalue(Uc_detail1.GetValue(row_No, "denname"), TypeS.Str) = "" Then
                     MessageBox.Show((row_No + 1).ToString & "行目の送り状種類が選択されていません。")
                     Uc_detail1.CurrentCellPosition = New CellPosition(row_No, "okurijo_name")
                     Uc_detail1.FirstDisplayedCellPosition = New CellPosition(row_No, "cb_row")
@@ -116,14 +116,14 @@ Partial Public Class frm_uketuke
                 ' The zip/prefecture check runs only when addresscheck.dll sits beside the
                 ' executable and the zip is not blank. It applies to every row, whether modified
                 ' or not.
-                If blankcheckvalue(Uc_detail1.GetValue(row_No, "customer_zip"), TypeS.ToString) <> "" Then
+                If blankcheckvalue(Uc_detail1.GetValue(row_No, "customer_zip"), TypeS.Str) <> "" Then
                     Dim sKen As String = ""
 
                     Dim sSQL As String
                     sSQL = ""
                     ' Hyphens are removed and quotes doubled before the zip is placed in the SQL,
                     ' so 100-0001 is looked up as 1000001.
-                    sSQL = " SELECT zip, ken, city, town FROM ZIP where zip = '" & blankcheckvalue(Uc_detail1.GetValue(row_No, "customer_zip"), TypeS.ToString).ToString.Replace("-", "").Replace("'", "''") & "'"
+                    sSQL = " SELECT zip, ken, city, town FROM ZIP where zip = '" & blankcheckvalue(Uc_detail1.GetValue(row_No, "customer_zip"), TypeS.Str).ToString.Replace("-", "").Replace("'", "''") & "'"
 
                     Dim ds As New DataSet
                     If MySqlSelect(sSQL, ds, True) = False Then
@@ -133,7 +133,7 @@ Partial Public Class frm_uketuke
                     ' If several ZIP rows match, the prefecture of the last one is used.
                     If ds.Tables(0).Rows.Count > 0 Then
                         For Each r As DataRow In ds.Tables(0).Rows
-                            sKen = blankcheckvalue(r("ken"), TypeS.ToString)
+                            sKen = blankcheckvalue(r("ken"), TypeS.Str)
                         Next
                     Else
                         MessageBox.Show((row_No + 1).ToString & "行目の郵便番号が見つかりませんでした。")
@@ -142,7 +142,7 @@ Partial Public Class frm_uketuke
 
                     ds.Dispose()
                     Dim sAdd As String
-                    sAdd = blankcheckvalue(Uc_detail1.GetValue(row_No, "customer_add1"), TypeS.ToString) + blankcheckvalue(Uc_detail1.GetValue(row_No, "customer_add2"), TypeS.ToString) + blankcheckvalue(Uc_detail1.GetValue(row_No, "customer_add3"), TypeS.ToString)
+                    sAdd = blankcheckvalue(Uc_detail1.GetValue(row_No, "customer_add1"), TypeS.Str) + blankcheckvalue(Uc_detail1.GetValue(row_No, "customer_add2"), TypeS.Str) + blankcheckvalue(Uc_detail1.GetValue(row_No, "customer_add3"), TypeS.Str)
                     ' The joined add1+add2+add3 must begin with the prefecture. For example, with
                     ' ken 東京都, the address 東京都港区 passes and 神奈川県横浜市 fails.
                     If sAdd Like sKen & "*" = False Then
@@ -153,13 +153,13 @@ Partial Public Class frm_uketuke
             End If
 
             'い郵便番号チェック
-            Select Case Convert.ToInt64(blankcheckvalue(Uc_detail1.GetValue(row_No, "denname"), TypeS.ToString))
+            Select Case Convert.ToInt64(blankcheckvalue(Uc_detail1.GetValue(row_No, "denname"), TypeS.Str))
                 ' These invoice types need a zip and courier sorting data. The seal types below
                 ' get the same checks with a different message. denname is already known to be
                 ' non-blank here and must convert to a number.
                 Case 143 To 145, 148 To 157, 237 To 336
                     'い郵便番号必須対応 2019-03-04 ADDSTR
-                    If blankcheckvalue(Uc_detail1.GetValue(row_No, "customer_zip"), TypeS.ToString).Trim = "" Then
+                    If blankcheckvalue(Uc_detail1.GetValue(row_No, "customer_zip"), TypeS.Str).Trim = "" Then
                         MessageBox.Show((row_No + 1).ToString & "行目の郵便番号が指定されていません。" + vbNewLine + "B2タイプの送り状は、郵便番号が必要です。")
                         Return False
                     End If
@@ -168,7 +168,7 @@ Partial Public Class frm_uketuke
                     Dim cSiwake As New DrataVio.Cls_siwake
                     ' A False from SearchKey means the zip has no sorting entry for this invoice
                     ' type.
-                    If Not cSiwake.SearchKey(blankcheckvalue(Uc_detail1.GetValue(row_No, "customer_zip"), TypeS.ToString).Trim, blankcheckvalue(Uc_detail1.GetValue(row_No, "denname"), TypeS.ToString), Nothing, Nothing) Then
+                    If Not cSiwake.SearchKey(blankcheckvalue(Uc_detail1.GetValue(row_No, "customer_zip"), TypeS.Str).Trim, blankcheckvalue(Uc_detail1.GetValue(row_No, "denname"), TypeS.Str), Nothing, Nothing) Then
                         MessageBox.Show((row_No + 1).ToString & "行目の該当郵便番号の仕訳データが見つかりません。" + vbNewLine + "郵便番号の確認もしくは仕訳データが古くないか確認してください。")
                         Return False
                     Else
@@ -177,7 +177,7 @@ Partial Public Class frm_uketuke
                         If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\wakayama.dll") Then
                             ' Size is required only when wakayama.dll is present beside the
                             ' executable.
-                            If blankcheckvalue(blankcheckvalue(Uc_detail1.GetValue(row_No, "yprisize"), TypeS.ToString), TypeS.ToString).ToString = "" Then
+                            If blankcheckvalue(blankcheckvalue(Uc_detail1.GetValue(row_No, "yprisize"), TypeS.Str), TypeS.Str).ToString = "" Then
                                 MessageBox.Show((row_No + 1).ToString & "行目のｻｲｽﾞが指定されていません。")
                                 Return False
                             End If
@@ -185,19 +185,19 @@ Partial Public Class frm_uketuke
                         'い和歌山対応 2019-05-20 ADDEND
                     End If
                 Case 146 To 147, 158 To 168, 337 To 436
-                    If blankcheckvalue(Uc_detail1.GetValue(row_No, "customer_zip"), TypeS.ToString).Trim = "" Then
+                    If blankcheckvalue(Uc_detail1.GetValue(row_No, "customer_zip"), TypeS.Str).Trim = "" Then
                         MessageBox.Show((row_No + 1).ToString & "行目の郵便番号が指定されていません。" + vbNewLine + "シールタイプの送り状は、郵便番号が必要です。")
                         Return False
                     End If
                     Dim cSiwake As New DrataVio.Cls_siwake
-                    If Not cSiwake.SearchKey(blankcheckvalue(Uc_detail1.GetValue(row_No, "customer_zip"), TypeS.ToString).Trim, blankcheckvalue(Uc_detail1.GetValue(row_No, "denname"), TypeS.ToString), Nothing, Nothing) Then
+                    If Not cSiwake.SearchKey(blankcheckvalue(Uc_detail1.GetValue(row_No, "customer_zip"), TypeS.Str).Trim, blankcheckvalue(Uc_detail1.GetValue(row_No, "denname"), TypeS.Str), Nothing, Nothing) Then
                         MessageBox.Show((row_No + 1).ToString & "行目の該当郵便番号の仕訳データが見つかりません。" + vbNewLine + "郵便番号の確認もしくは仕訳データが古くないか確認してください。")
                         Return False
                     Else
                         cSiwake.Dispose()
                         'い和歌山対応 2019-05-20 ADDSTR
                         If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\wakayama.dll") Then
-                            If blankcheckvalue(Uc_detail1.GetValue(row_No, "yprisize"), TypeS.ToString).ToString = "" Then
+                            If blankcheckvalue(Uc_detail1.GetValue(row_No, "yprisize"), TypeS.Str).ToString = "" Then
                                 MessageBox.Show((row_No + 1).ToString & "行目のｻｲｽﾞが指定されていません。")
                                 Return False
                             End If
@@ -208,7 +208,7 @@ Partial Public Class frm_uketuke
 
             ' Under Option Strict Off the string value is compared as a number against these
             ' cash-on-delivery invoice types.
-            Select Case blankcheckvalue(Uc_detail1.GetValue(row_No, "denname"), TypeS.ToString)
+            Select Case blankcheckvalue(Uc_detail1.GetValue(row_No, "denname"), TypeS.Str)
                 Case 148 To 150, 152, 154, 238, 240, 250, 251, 252, 253
                     Dim imvakei As Long = 0
                     Dim imvakei2 As Long = 0
@@ -216,24 +216,24 @@ Partial Public Class frm_uketuke
                     Dim imvakei4 As Long = 0
                     ' A blank or non-numeric value fails Convert.ToInt64 and counts as 0.
                     Try
-                        imvakei = Convert.ToInt64(blankcheckvalue(Uc_detail1.GetValue(row_No, "soryo"), TypeS.ToString))
+                        imvakei = Convert.ToInt64(blankcheckvalue(Uc_detail1.GetValue(row_No, "soryo"), TypeS.Str))
                     Catch ex As Exception
                         imvakei = 0
                     End Try
 
                     Try
-                        imvakei2 = Convert.ToInt64(blankcheckvalue(Uc_detail1.GetValue(row_No, "syohin_amount1"), TypeS.ToString))
+                        imvakei2 = Convert.ToInt64(blankcheckvalue(Uc_detail1.GetValue(row_No, "syohin_amount1"), TypeS.Str))
                     Catch ex As Exception
                         imvakei2 = 0
                     End Try
 
                     Try
-                        imvakei3 = Convert.ToInt64(blankcheckvalue(Uc_detail1.GetValue(row_No, "syohin_amount2"), TypeS.ToString))
+                        imvakei3 = Convert.ToInt64(blankcheckvalue(Uc_detail1.GetValue(row_No, "syohin_amount2"), TypeS.Str))
                     Catch ex As Exception
                         imvakei3 = 0
                     End Try
                     Try
-                        imvakei4 = Convert.ToInt64(blankcheckvalue(Uc_detail1.GetValue(row_No, "syohin_amount3"), TypeS.ToString))
+                        imvakei4 = Convert.ToInt64(blankcheckvalue(Uc_detail1.GetValue(row_No, "syohin_amount3"), TypeS.Str))
                     Catch ex As Exception
                         imvakei4 = 0
                     End Try
@@ -283,21 +283,21 @@ Partial Public Class frm_uketuke
                 ' ue_detail_getdata read from the grid, so the detail is stored against the
                 ' order's own customer.
                 details.Customer_id = buy_.Customer_id
-                details.Customer_name = blankcheckvalue(buy_.Customer_name, TypeS.ToString).ToString
-                details.keisyo = blankcheckvalue(buy_.keisyo, TypeS.ToString).ToString
-                details.Customer_name2 = blankcheckvalue(buy_.Customer_name2, TypeS.ToString).ToString
+                details.Customer_name = blankcheckvalue(buy_.Customer_name, TypeS.Str).ToString
+                details.keisyo = blankcheckvalue(buy_.keisyo, TypeS.Str).ToString
+                details.Customer_name2 = blankcheckvalue(buy_.Customer_name2, TypeS.Str).ToString
                 ' Long-dash characters are stripped from the zip, so a value like 100ー0001 is
                 ' stored as 1000001.
-                details.Customer_zip = blankcheckvalue(buy_.Customer_zip.Replace("ー", "").Replace("ｰ", ""), TypeS.ToString).ToString
-                details.Customer_add1 = blankcheckvalue(buy_.Customer_add1, TypeS.ToString).ToString
-                details.Customer_add2 = blankcheckvalue(buy_.Customer_add2, TypeS.ToString).ToString
-                details.Customer_add3 = blankcheckvalue(buy_.Customer_add3, TypeS.ToString).ToString
-                details.Customer_fax = blankcheckvalue(buy_.Customer_fax, TypeS.ToString).ToString
-                details.Customer_keitai = blankcheckvalue(buy_.Customer_keitai, TypeS.ToString).ToString
-                details.Customer_tel = blankcheckvalue(buy_.Customer_tel, TypeS.ToString).ToString
-                details.Customer_kana = blankcheckvalue(buy_.Customer_kana, TypeS.ToString).ToString
-                details.Customer_email = blankcheckvalue(buy_.Customer_email, TypeS.ToString).ToString
-                details.Customer_tel2 = blankcheckvalue(buy_.Customer_tel2, TypeS.ToString).ToString
+                details.Customer_zip = blankcheckvalue(buy_.Customer_zip.Replace("ー", "").Replace("ｰ", ""), TypeS.Str).ToString
+                details.Customer_add1 = blankcheckvalue(buy_.Customer_add1, TypeS.Str).ToString
+                details.Customer_add2 = blankcheckvalue(buy_.Customer_add2, TypeS.Str).ToString
+                details.Customer_add3 = blankcheckvalue(buy_.Customer_add3, TypeS.Str).ToString
+                details.Customer_fax = blankcheckvalue(buy_.Customer_fax, TypeS.Str).ToString
+                details.Customer_keitai = blankcheckvalue(buy_.Customer_keitai, TypeS.Str).ToString
+                details.Customer_tel = blankcheckvalue(buy_.Customer_tel, TypeS.Str).ToString
+                details.Customer_kana = blankcheckvalue(buy_.Customer_kana, TypeS.Str).ToString
+                details.Customer_email = blankcheckvalue(buy_.Customer_email, TypeS.Str).ToString
+                details.Customer_tel2 = blankcheckvalue(buy_.Customer_tel2, TypeS.Str).ToString
             End If
             'い動荷主対応 2019-04-22 ADDEND
 
@@ -309,7 +309,7 @@ Partial Public Class frm_uketuke
             Dim c As New cls.Cls_Tyumon
             ' A blank row_no marks a detail not yet saved, which is created. Any other value
             ' updates the existing detail.
-            If blankcheckvalue(details.row_no, TypeS.ToString).ToString = "" Then
+            If blankcheckvalue(details.row_no, TypeS.Str).ToString = "" Then
                 If Not c.CreateTyumonDetail(buy_, details, con, tx, Nothing) Then
                     c.Dispose()
                     Return False

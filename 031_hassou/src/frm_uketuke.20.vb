@@ -22,51 +22,51 @@ Partial Public Class frm_uketuke
         buydetail.koshin_dt = Date.Now.ToString("yyyy/MM/dd HH: mm:ss")
         ' Shorter IDs are zero-padded to 6 characters, for example "123" becomes "000123". Longer
         ' IDs are left as they are.
-        buydetail.Customer_id = BlankCheckValue(Uc_detail1.GetValue(row, "customer_id"), TypeS.strTyp).ToString.PadLeft(6, "0"c)            '顧客ID
-        buydetail.Customer_name = BlankCheckValue(Uc_detail1.GetValue(row, "customer_name"), TypeS.strTyp).ToString                           '顧客名1
-        buydetail.keisyo = BlankCheckValue(Uc_detail1.GetValue(row, "keisyo"), TypeS.strTyp).ToString
-        buydetail.Customer_name2 = BlankCheckValue(Uc_detail1.GetValue(row, "customer_name2"), TypeS.strTyp).ToString                         '顧客名2
+        buydetail.Customer_id = BlankCheckValue(Uc_detail1.GetValue(row, "customer_id"), TypeS.Str).ToString.PadLeft(6, "0"c)            '顧客ID
+        buydetail.Customer_name = BlankCheckValue(Uc_detail1.GetValue(row, "customer_name"), TypeS.Str).ToString                           '顧客名1
+        buydetail.keisyo = BlankCheckValue(Uc_detail1.GetValue(row, "keisyo"), TypeS.Str).ToString
+        buydetail.Customer_name2 = BlankCheckValue(Uc_detail1.GetValue(row, "customer_name2"), TypeS.Str).ToString                         '顧客名2
         Dim ob_nosi As cls.Cls_nosi
         Try
             ' Three dash forms are stripped: ASCII, full-width and half-width. For example,
             ' 123-4567 becomes 1234567.
-            buydetail.Customer_zip = (BlankCheckValue(Uc_detail1.GetValue(row, "customer_zip"), TypeS.strTyp).ToString.Replace("-", "").Replace("ー", "").Replace("ｰ", ""))            '顧客郵便番号
+            buydetail.Customer_zip = (BlankCheckValue(Uc_detail1.GetValue(row, "customer_zip"), TypeS.Str).ToString.Replace("-", "").Replace("ー", "").Replace("ｰ", ""))            '顧客郵便番号
         Catch ex As Exception
             buydetail.Customer_zip = ""
         End Try
-        buydetail.Customer_add1 = BlankCheckValue(Uc_detail1.GetValue(row, "customer_add1"), TypeS.strTyp).ToString                         '顧客住所1
-        buydetail.Customer_add2 = BlankCheckValue(Uc_detail1.GetValue(row, "customer_add2"), TypeS.strTyp).ToString                         '顧客住所2
-        buydetail.Customer_add3 = BlankCheckValue(Uc_detail1.GetValue(row, "customer_add3"), TypeS.strTyp).ToString                         '顧客住所3
-        buydetail.Customer_fax = BlankCheckValue(Uc_detail1.GetValue(row, "customer_fax"), TypeS.strTyp).ToString                           '顧客FAX
-        buydetail.Customer_keitai = BlankCheckValue(Uc_detail1.GetValue(row, "customer_keitai"), TypeS.strTyp).ToString                     '顧客携帯
-        buydetail.Customer_tel = BlankCheckValue(Uc_detail1.GetValue(row, "customer_tel"), TypeS.strTyp).ToString                           '顧客TEL
-        buydetail.yprisize = BlankCheckValue(Uc_detail1.GetValue(row, "yprisize"), TypeS.strTyp).ToString
+        buydetail.Customer_add1 = BlankCheckValue(Uc_detail1.GetValue(row, "customer_add1"), TypeS.Str).ToString                         '顧客住所1
+        buydetail.Customer_add2 = BlankCheckValue(Uc_detail1.GetValue(row, "customer_add2"), TypeS.Str).ToString                         '顧客住所2
+        buydetail.Customer_add3 = BlankCheckValue(Uc_detail1.GetValue(row, "customer_add3"), TypeS.Str).ToString                         '顧客住所3
+        buydetail.Customer_fax = BlankCheckValue(Uc_detail1.GetValue(row, "customer_fax"), TypeS.Str).ToString                           '顧客FAX
+        buydetail.Customer_keitai = BlankCheckValue(Uc_detail1.GetValue(row, "customer_keitai"), TypeS.Str).ToString                     '顧客携帯
+        buydetail.Customer_tel = BlankCheckValue(Uc_detail1.GetValue(row, "customer_tel"), TypeS.Str).ToString                           '顧客TEL
+        buydetail.yprisize = BlankCheckValue(Uc_detail1.GetValue(row, "yprisize"), TypeS.Str).ToString
 
-        buydetail.syohin_id1 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_id1"), TypeS.strTyp).ToString                               '商品ID1
-        buydetail.syohin_name1 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_name1"), TypeS.strTyp).ToString                           '商品名1
-        buydetail.Syohin_tanka1 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_tanka1"), TypeS.curTyp).ToString                         '商品単価1
-        buydetail.Syohin_su1 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_su1"), TypeS.curTyp).ToString                               '商品数量1
-        buydetail.Syohin_amount1 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_amount1"), TypeS.curTyp).ToString                       '商品金額1
+        buydetail.syohin_id1 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_id1"), TypeS.Str).ToString                               '商品ID1
+        buydetail.syohin_name1 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_name1"), TypeS.Str).ToString                           '商品名1
+        buydetail.Syohin_tanka1 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_tanka1"), TypeS.Num).ToString                         '商品単価1
+        buydetail.Syohin_su1 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_su1"), TypeS.Num).ToString                               '商品数量1
+        buydetail.Syohin_amount1 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_amount1"), TypeS.Num).ToString                       '商品金額1
         buydetail.syo_flg1 = buydetail_(row).syo_flg1
         ' An empty name cell is set to "" so that later reads of the cell never see Nothing.
         If Uc_detail1.GetValue(row, "syohin_name1") Is Nothing Then
             Uc_detail1.SetValue(row, "syohin_name1", "")
         End If
-        buydetail.syohin_id2 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_id2"), TypeS.strTyp).ToString                               '商品ID2
-        buydetail.syohin_name2 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_name2"), TypeS.strTyp).ToString                           '商品名2
-        buydetail.Syohin_tanka2 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_tanka2"), TypeS.curTyp).ToString                         '商品単価2
-        buydetail.Syohin_su2 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_su2"), TypeS.curTyp).ToString                               '商品数量2
-        buydetail.Syohin_amount2 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_amount2"), TypeS.curTyp).ToString    '商品金額2
+        buydetail.syohin_id2 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_id2"), TypeS.Str).ToString                               '商品ID2
+        buydetail.syohin_name2 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_name2"), TypeS.Str).ToString                           '商品名2
+        buydetail.Syohin_tanka2 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_tanka2"), TypeS.Num).ToString                         '商品単価2
+        buydetail.Syohin_su2 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_su2"), TypeS.Num).ToString                               '商品数量2
+        buydetail.Syohin_amount2 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_amount2"), TypeS.Num).ToString    '商品金額2
         If Uc_detail1.GetValue(row, "syohin_name2") Is Nothing Then
             Uc_detail1.SetValue(row, "syohin_name2", "")
         End If
 
         '商品ID3
-        buydetail.syohin_id3 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_id3"), TypeS.strTyp).ToString                               '商品ID3
-        buydetail.syohin_name3 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_name3"), TypeS.strTyp).ToString                           '商品名3
-        buydetail.Syohin_tanka3 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_tanka3"), TypeS.curTyp).ToString                         '商品単価3
-        buydetail.Syohin_su3 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_su3"), TypeS.curTyp).ToString                               '商品数量3
-        buydetail.Syohin_amount3 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_amount3"), TypeS.curTyp).ToString                       '商品金額3
+        buydetail.syohin_id3 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_id3"), TypeS.Str).ToString                               '商品ID3
+        buydetail.syohin_name3 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_name3"), TypeS.Str).ToString                           '商品名3
+        buydetail.Syohin_tanka3 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_tanka3"), TypeS.Num).ToString                         '商品単価3
+        buydetail.Syohin_su3 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_su3"), TypeS.Num).ToString                               '商品数量3
+        buydetail.Syohin_amount3 = BlankCheckValue(Uc_detail1.GetValue(row, "syohin_amount3"), TypeS.Num).ToString                       '商品金額3
         If Uc_detail1.GetValue(row, "syohin_name3") Is Nothing Then
             Uc_detail1.SetValue(row, "syohin_name3", "")
         End If
@@ -83,7 +83,7 @@ Partial Public Class frm_uketuke
             buydetail.haitatsu_kibo_dt = Nothing
         End Try
         Try
-            buydetail.kibo_jikan = BlankCheckValue(Uc_detail1.GetValue(row, "kibo_jikan"), TypeS.intTyp).ToString                           '配達予定時間
+            buydetail.kibo_jikan = BlankCheckValue(Uc_detail1.GetValue(row, "kibo_jikan"), TypeS.Num).ToString                           '配達予定時間
         Catch ex As Exception
             buydetail.kibo_jikan = ""
         End Try
@@ -104,10 +104,10 @@ Partial Public Class frm_uketuke
         End If
 
 
-        buydetail.Soryo = BlankCheckValue(Uc_detail1.GetValue(row, "soryo"), TypeS.curTyp).ToString                                '送料
-        buydetail.print_su = BlankCheckValue(Uc_detail1.GetValue(row, "print_su"), TypeS.intTyp).ToString                          '出力枚数
-        buydetail.print_su_koguti = BlankCheckValue(Uc_detail1.GetValue(row, "print_su_koguti"), TypeS.intTyp).ToString            '出力枚数小口
-        buydetail.tekiyo_cd = BlankCheckValue(Uc_detail1.GetValue(row, "tekiyo_cd"), TypeS.strTyp).ToString                      '摘要コード
+        buydetail.Soryo = BlankCheckValue(Uc_detail1.GetValue(row, "soryo"), TypeS.Num).ToString                                '送料
+        buydetail.print_su = BlankCheckValue(Uc_detail1.GetValue(row, "print_su"), TypeS.Num).ToString                          '出力枚数
+        buydetail.print_su_koguti = BlankCheckValue(Uc_detail1.GetValue(row, "print_su_koguti"), TypeS.Num).ToString            '出力枚数小口
+        buydetail.tekiyo_cd = BlankCheckValue(Uc_detail1.GetValue(row, "tekiyo_cd"), TypeS.Str).ToString                      '摘要コード
         ' is_okurijo is overwritten from denname first, so dentype always equals the denname cell.
         Uc_detail1.SetValue(row, "is_okurijo", Uc_detail1.GetValue(row, "denname"))
         buydetail.dentype = CType(Uc_detail1.GetValue(row, "is_okurijo"), String)
@@ -154,15 +154,15 @@ Partial Public Class frm_uketuke
             buydetail.is_kumi3 = "0"
         End If
 
-        buydetail.juryo1 = BlankCheckValue(Uc_detail1.GetValue(row, "is_juryo1"), TypeS.curTyp).ToString
-        buydetail.juryo2 = BlankCheckValue(Uc_detail1.GetValue(row, "is_juryo2"), TypeS.curTyp).ToString
-        buydetail.juryo3 = BlankCheckValue(Uc_detail1.GetValue(row, "is_juryo3"), TypeS.curTyp).ToString
+        buydetail.juryo1 = BlankCheckValue(Uc_detail1.GetValue(row, "is_juryo1"), TypeS.Num).ToString
+        buydetail.juryo2 = BlankCheckValue(Uc_detail1.GetValue(row, "is_juryo2"), TypeS.Num).ToString
+        buydetail.juryo3 = BlankCheckValue(Uc_detail1.GetValue(row, "is_juryo3"), TypeS.Num).ToString
 
-        buydetail.group1 = BlankCheckValue(Uc_detail1.GetValue(row, "is_soryoGroup1"), TypeS.strTyp).ToString               'グループ
-        buydetail.group2 = BlankCheckValue(Uc_detail1.GetValue(row, "is_soryoGroup2"), TypeS.strTyp).ToString               'グループ
-        buydetail.group3 = BlankCheckValue(Uc_detail1.GetValue(row, "is_soryoGroup3"), TypeS.strTyp).ToString               'グループ
+        buydetail.group1 = BlankCheckValue(Uc_detail1.GetValue(row, "is_soryoGroup1"), TypeS.Str).ToString               'グループ
+        buydetail.group2 = BlankCheckValue(Uc_detail1.GetValue(row, "is_soryoGroup2"), TypeS.Str).ToString               'グループ
+        buydetail.group3 = BlankCheckValue(Uc_detail1.GetValue(row, "is_soryoGroup3"), TypeS.Str).ToString               'グループ
 
-        buydetail.KogutiDentype = BlankCheckValue(Uc_detail1.GetValue(row, "is_koguti"), TypeS.strTyp).ToString              '伝票区分(小口の場合は1)
+        buydetail.KogutiDentype = BlankCheckValue(Uc_detail1.GetValue(row, "is_koguti"), TypeS.Str).ToString              '伝票区分(小口の場合は1)
 
         ' The breakdown lists are joined in order 1, 2, 3. A list with no entry for this row adds
         ' nothing. For example, 2 + 0 + 1 items give an array of 3.

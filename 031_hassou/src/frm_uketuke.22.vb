@@ -266,7 +266,7 @@ Partial Public Class frm_uketuke
         WhereData(9) = "@seikyu_amount"
         ' CType from a decimal total to Long rounds to even, so a footer total of 1234.5 is stored
         ' as 1234.
-        Dim ll_amount As Long = CType(BlankCheckValue(Me.Uc_detail1.ColumnFooters(0).Cells("sum_total").Value, TypeS.S_number), Long)
+        Dim ll_amount As Long = CType(BlankCheckValue(Me.Uc_detail1.ColumnFooters(0).Cells("sum_total").Value, TypeS.Num), Long)
         Data(9) = ll_amount
         WhereData(10) = "@tax_rates"
         Data(10) = ls_tax_rates
@@ -372,19 +372,19 @@ Partial Public Class frm_uketuke
         Else
             cust.Customer_id = CLng(buy_.Customer_id)   '請求先
         End If
-        cust.Customer_name = BlankCheckValue(buy_.Customer_name, TypeS.S_char).ToString   '請求先名
-        cust.keisyo = BlankCheckValue(buy_.keisyo, TypeS.S_char).ToString   '敬称
-        cust.Customer_name2 = BlankCheckValue(buy_.Customer_name2, TypeS.S_char).ToString   '請求先名2
+        cust.Customer_name = BlankCheckValue(buy_.Customer_name, TypeS.Str).ToString   '請求先名
+        cust.keisyo = BlankCheckValue(buy_.keisyo, TypeS.Str).ToString   '敬称
+        cust.Customer_name2 = BlankCheckValue(buy_.Customer_name2, TypeS.Str).ToString   '請求先名2
         ' Both full-width and half-width prolonged-sound marks are removed from the postal code.
-        cust.Customer_zip = BlankCheckValue(buy_.Customer_zip.Replace("ー", "").Replace("ｰ", ""), TypeS.S_char).ToString   '請求先郵便番号
-        cust.Customer_add1 = BlankCheckValue(buy_.Customer_add1, TypeS.S_char).ToString   '請求先住所1
-        cust.Customer_add2 = BlankCheckValue(buy_.Customer_add2, TypeS.S_char).ToString   '請求先住所2
-        cust.Customer_add3 = BlankCheckValue(buy_.Customer_add3, TypeS.S_char).ToString   '請求先住所3
-        cust.Customer_fax = BlankCheckValue(buy_.Customer_fax, TypeS.S_char).ToString   'FAX
-        cust.Customer_keitai = BlankCheckValue(buy_.Customer_keitai, TypeS.S_char).ToString   '携帯電話
-        cust.Customer_tel = BlankCheckValue(buy_.Customer_tel, TypeS.S_char).ToString   '電話番号
-        cust.Customer_kana = BlankCheckValue(buy_.Customer_kana, TypeS.S_char).ToString   '依頼主カナ
-        cust.Customer_email = BlankCheckValue(buy_.Customer_email, TypeS.S_char).ToString   '依頼主メールアドレス
+        cust.Customer_zip = BlankCheckValue(buy_.Customer_zip.Replace("ー", "").Replace("ｰ", ""), TypeS.Str).ToString   '請求先郵便番号
+        cust.Customer_add1 = BlankCheckValue(buy_.Customer_add1, TypeS.Str).ToString   '請求先住所1
+        cust.Customer_add2 = BlankCheckValue(buy_.Customer_add2, TypeS.Str).ToString   '請求先住所2
+        cust.Customer_add3 = BlankCheckValue(buy_.Customer_add3, TypeS.Str).ToString   '請求先住所3
+        cust.Customer_fax = BlankCheckValue(buy_.Customer_fax, TypeS.Str).ToString   'FAX
+        cust.Customer_keitai = BlankCheckValue(buy_.Customer_keitai, TypeS.Str).ToString   '携帯電話
+        cust.Customer_tel = BlankCheckValue(buy_.Customer_tel, TypeS.Str).ToString   '電話番号
+        cust.Customer_kana = BlankCheckValue(buy_.Customer_kana, TypeS.Str).ToString   '依頼主カナ
+        cust.Customer_email = BlankCheckValue(buy_.Customer_email, TypeS.Str).ToString   '依頼主メールアドレス
         ue_custadd(cust, True)
     End Sub
 
@@ -416,16 +416,16 @@ Partial Public Class frm_uketuke
         Dim cust As New cls.StrCustomer
         ' The ID is zero-padded to six digits, e.g. "42" becomes "000042".
         cust.Customer_id = id.PadLeft(6, "0"c)   '依頼主
-        cust.Customer_name = BlankCheckValue(customer_.Cname, TypeS.S_char).ToString   '依頼主名
-        cust.keisyo = BlankCheckValue(customer_.Ckeisyo, TypeS.S_char).ToString   '敬称
-        cust.Customer_name2 = BlankCheckValue(customer_.Cname2, TypeS.S_char).ToString   '依頼主名2
-        cust.Customer_zip = BlankCheckValue(customer_.Czip.Replace("ー", "").Replace("ｰ", ""), TypeS.S_char).ToString   '依頼主郵便番号
-        cust.Customer_add1 = BlankCheckValue(customer_.Cadd1, TypeS.S_char).ToString   '依頼主住所1
-        cust.Customer_add2 = BlankCheckValue(customer_.Cadd2, TypeS.S_char).ToString   '依頼主住所2
-        cust.Customer_add3 = BlankCheckValue(customer_.Cadd3, TypeS.S_char).ToString   '依頼主住所3
-        cust.Customer_fax = BlankCheckValue(customer_.Cfax, TypeS.S_char).ToString   'FAX
-        cust.Customer_keitai = BlankCheckValue(customer_.Ckeitai, TypeS.S_char).ToString   '携帯電話
-        cust.Customer_tel = BlankCheckValue(customer_.Ctel, TypeS.S_char).ToString   '電話番号
+        cust.Customer_name = BlankCheckValue(customer_.Cname, TypeS.Str).ToString   '依頼主名
+        cust.keisyo = BlankCheckValue(customer_.Ckeisyo, TypeS.Str).ToString   '敬称
+        cust.Customer_name2 = BlankCheckValue(customer_.Cname2, TypeS.Str).ToString   '依頼主名2
+        cust.Customer_zip = BlankCheckValue(customer_.Czip.Replace("ー", "").Replace("ｰ", ""), TypeS.Str).ToString   '依頼主郵便番号
+        cust.Customer_add1 = BlankCheckValue(customer_.Cadd1, TypeS.Str).ToString   '依頼主住所1
+        cust.Customer_add2 = BlankCheckValue(customer_.Cadd2, TypeS.Str).ToString   '依頼主住所2
+        cust.Customer_add3 = BlankCheckValue(customer_.Cadd3, TypeS.Str).ToString   '依頼主住所3
+        cust.Customer_fax = BlankCheckValue(customer_.Cfax, TypeS.Str).ToString   'FAX
+        cust.Customer_keitai = BlankCheckValue(customer_.Ckeitai, TypeS.Str).ToString   '携帯電話
+        cust.Customer_tel = BlankCheckValue(customer_.Ctel, TypeS.Str).ToString   '電話番号
         customer_.Dispose()
 
         ue_custadd(cust, False)
@@ -443,9 +443,9 @@ Partial Public Class frm_uketuke
 
         ' Blank billing and requester codes become the text "null", while a blank customer code
         ' stays "".
-        If CStr(BlankCheckValue(seikyucd, TypeS.S_char)).ToString = "" Then seikyucd = "null"
-        If CStr(BlankCheckValue(iraicd, TypeS.S_char)).ToString = "" Then iraicd = "null"
-        If CStr(BlankCheckValue(custcd, TypeS.S_char)).ToString = "" Then custcd = ""
+        If CStr(BlankCheckValue(seikyucd, TypeS.Str)).ToString = "" Then seikyucd = "null"
+        If CStr(BlankCheckValue(iraicd, TypeS.Str)).ToString = "" Then iraicd = "null"
+        If CStr(BlankCheckValue(custcd, TypeS.Str)).ToString = "" Then custcd = ""
 
 
         Dim cls_syohin As cls.Cls_syohin
@@ -453,9 +453,9 @@ Partial Public Class frm_uketuke
         Dim syohinid2 As String = ""
         Dim syohinid3 As String = ""
         Dim syohintanka As Decimal = 0
-        syohinid1 = CStr(BlankCheckValue(Uc_detail1.GetValue(row, "syohin_id1"), TypeS.S_char)).ToString
-        syohinid2 = CStr(BlankCheckValue(Uc_detail1.GetValue(row, "syohin_id2"), TypeS.S_char)).ToString
-        syohinid3 = CStr(BlankCheckValue(Uc_detail1.GetValue(row, "syohin_id3"), TypeS.S_char)).ToString
+        syohinid1 = CStr(BlankCheckValue(Uc_detail1.GetValue(row, "syohin_id1"), TypeS.Str)).ToString
+        syohinid2 = CStr(BlankCheckValue(Uc_detail1.GetValue(row, "syohin_id2"), TypeS.Str)).ToString
+        syohinid3 = CStr(BlankCheckValue(Uc_detail1.GetValue(row, "syohin_id3"), TypeS.Str)).ToString
 
         ' A slot with no product ID, or a product that is not found, keeps its price and amount.
         If syohinid1 <> "" Then
@@ -463,7 +463,7 @@ Partial Public Class frm_uketuke
             cls_syohin = New cls.Cls_syohin
             If cls_syohin.SearchKeySyohin(syohinid1, Hassou.ClsGloval.gs_company, Nothing, Nothing, custcd, seikyucd, iraicd) = True Then
                 Uc_detail1.SetValue(row, "syohin_tanka1", cls_syohin.syohintanka)
-                syohintanka = CType(BlankCheckValue(Uc_detail1.GetValue(row, "syohin_su1"), TypeS.S_decimal), Decimal)
+                syohintanka = CType(BlankCheckValue(Uc_detail1.GetValue(row, "syohin_su1"), TypeS.Num), Decimal)
                 Uc_detail1.SetValue(row, "syohin_amount1", syohintanka * cls_syohin.syohintanka)
             Else
             End If
@@ -475,7 +475,7 @@ Partial Public Class frm_uketuke
             cls_syohin = New cls.Cls_syohin
             If cls_syohin.SearchKeySyohin(syohinid2, Hassou.ClsGloval.gs_company, Nothing, Nothing, custcd, seikyucd, iraicd) = True Then
                 Uc_detail1.SetValue(row, "syohin_tanka2", cls_syohin.syohintanka)
-                syohintanka = CType(BlankCheckValue(Uc_detail1.GetValue(row, "syohin_su2"), TypeS.S_decimal), Decimal)
+                syohintanka = CType(BlankCheckValue(Uc_detail1.GetValue(row, "syohin_su2"), TypeS.Num), Decimal)
                 Uc_detail1.SetValue(row, "syohin_amount2", syohintanka * cls_syohin.syohintanka)
             Else
             End If
@@ -487,7 +487,7 @@ Partial Public Class frm_uketuke
             cls_syohin = New cls.Cls_syohin
             If cls_syohin.SearchKeySyohin(syohinid3, Hassou.ClsGloval.gs_company, Nothing, Nothing, custcd, seikyucd, iraicd) = True Then
                 Uc_detail1.SetValue(row, "syohin_tanka3", cls_syohin.syohintanka)
-                syohintanka = CType(BlankCheckValue(Uc_detail1.GetValue(row, "syohin_su3"), TypeS.S_decimal), Decimal)
+                syohintanka = CType(BlankCheckValue(Uc_detail1.GetValue(row, "syohin_su3"), TypeS.Num), Decimal)
                 Uc_detail1.SetValue(row, "syohin_amount3", syohintanka * cls_syohin.syohintanka)
             Else
             End If

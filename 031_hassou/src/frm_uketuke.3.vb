@@ -360,28 +360,28 @@ Partial Public Class frm_uketuke
         If c.Count > 0 Then
 
             ' Pads the ID to six digits, e.g. 42 becomes "000042".
-            buy_.Customer_id = BlankCheckValue(c(0).Customer_id, TypeS.typeString).ToString.PadLeft(6, "0")
-            buy_.Customer_name = BlankCheckValue(c(0).Customer_name, TypeS.typeString).ToString
-            buy_.keisyo = BlankCheckValue(c(0).keisyo, TypeS.typeString).ToString
-            buy_.Customer_name2 = BlankCheckValue(c(0).Customer_name2, TypeS.typeString).ToString
-            buy_.Customer_zip = BlankCheckValue(c(0).Customer_zip.Replace("ー", "").Replace("ｰ", ""), TypeS.typeString).ToString
-            buy_.Customer_add1 = BlankCheckValue(c(0).Customer_add1, TypeS.typeString).ToString
-            buy_.Customer_add2 = BlankCheckValue(c(0).Customer_add2, TypeS.typeString).ToString
-            buy_.Customer_add3 = BlankCheckValue(c(0).Customer_add3, TypeS.typeString).ToString
-            buy_.Customer_fax = BlankCheckValue(c(0).Customer_fax, TypeS.typeString).ToString
-            buy_.Customer_keitai = BlankCheckValue(c(0).Customer_keitai, TypeS.typeString).ToString
-            buy_.Customer_tel = BlankCheckValue(c(0).Customer_tel, TypeS.typeString).ToString
-            buy_.Customer_email = BlankCheckValue(c(0).Customer_email, TypeS.typeString).ToString
-            buy_.Customer_kana = BlankCheckValue(c(0).Customer_kana, TypeS.typeString).ToString
-            buy_.Customer_tel2 = BlankCheckValue(c(0).Customer_tel2, TypeS.typeString).ToString
+            buy_.Customer_id = BlankCheckValue(c(0).Customer_id, TypeS.Str).ToString.PadLeft(6, "0")
+            buy_.Customer_name = BlankCheckValue(c(0).Customer_name, TypeS.Str).ToString
+            buy_.keisyo = BlankCheckValue(c(0).keisyo, TypeS.Str).ToString
+            buy_.Customer_name2 = BlankCheckValue(c(0).Customer_name2, TypeS.Str).ToString
+            buy_.Customer_zip = BlankCheckValue(c(0).Customer_zip.Replace("ー", "").Replace("ｰ", ""), TypeS.Str).ToString
+            buy_.Customer_add1 = BlankCheckValue(c(0).Customer_add1, TypeS.Str).ToString
+            buy_.Customer_add2 = BlankCheckValue(c(0).Customer_add2, TypeS.Str).ToString
+            buy_.Customer_add3 = BlankCheckValue(c(0).Customer_add3, TypeS.Str).ToString
+            buy_.Customer_fax = BlankCheckValue(c(0).Customer_fax, TypeS.Str).ToString
+            buy_.Customer_keitai = BlankCheckValue(c(0).Customer_keitai, TypeS.Str).ToString
+            buy_.Customer_tel = BlankCheckValue(c(0).Customer_tel, TypeS.Str).ToString
+            buy_.Customer_email = BlankCheckValue(c(0).Customer_email, TypeS.Str).ToString
+            buy_.Customer_kana = BlankCheckValue(c(0).Customer_kana, TypeS.Str).ToString
+            buy_.Customer_tel2 = BlankCheckValue(c(0).Customer_tel2, TypeS.Str).ToString
             ' The note is kept from the screen, not taken from the customer record, so text
             ' already typed survives.
-            buy_.biko = BlankCheckValue(Me.Uc_header1.GetValue(0, "biko"), TypeS.typeString).ToString
+            buy_.biko = BlankCheckValue(Me.Uc_header1.GetValue(0, "biko"), TypeS.Str).ToString
             ' With no billing code, or a code of 0, the customer is billed as themself.
             If c(0).seikyu_cd = Nothing OrElse c(0).seikyu_cd = CLng(0) Then
                 buy_.seikyu_cd = buy_.Customer_id
             Else
-                buy_.seikyu_cd = BlankCheckValue(c(0).seikyu_cd, TypeS.typeString).ToString
+                buy_.seikyu_cd = BlankCheckValue(c(0).seikyu_cd, TypeS.Str).ToString
             End If
             'ヘッダー項目にコピー
 
@@ -460,7 +460,7 @@ Partial Public Class frm_uketuke
                     at_findname = oRow.Item("Customer_name").ToString
                     ' Only an empty or "0" flag counts as searchable; any other value marks the
                     ' match as excluded for the dialog.
-                    If BlankCheckValue(oRow.Item("non_search_flg"), TypeS.typeString).ToString = "" Or BlankCheckValue(oRow.Item("non_search_flg"), TypeS.typeString).ToString = "0" Then
+                    If BlankCheckValue(oRow.Item("non_search_flg"), TypeS.Str).ToString = "" Or BlankCheckValue(oRow.Item("non_search_flg"), TypeS.Str).ToString = "0" Then
                         ib_taisyogai = False
                     Else
                         ib_taisyogai = True
@@ -665,7 +665,7 @@ Partial Public Class frm_uketuke
 
             strSQL = "select customer_nyukin, nyukin_name from customer left outer join nyukin on "
             strSQL += " customer.company_cd = nyukin.company_cd and customer.customer_nyukin = nyukin.nyukin_cd "
-            strSQL += " where customer.customer_id = '" & BlankCheckValue(id, TypeS.typeString).ToString.Replace("'", "''") & "' and"
+            strSQL += " where customer.customer_id = '" & BlankCheckValue(id, TypeS.Str).ToString.Replace("'", "''") & "' and"
             strSQL += " customer.company_cd = '" & ClsGloval.gs_company & "' "
 
             Try

@@ -15,46 +15,46 @@ Partial Public Class frm_uketuke
         For i = 0 To Uc_detail1.RowCount - 1
 
             '依頼者が有った時のみ上代わりこみ
-            If BlankCheckValue(Uc_detail1.GetValue(i, "customer_id"), TypeS.str).ToString = "" Then
+            If BlankCheckValue(Uc_detail1.GetValue(i, "customer_id"), TypeS.Str).ToString = "" Then
                 If Uc_detail1.GetValue(i, "ib_iraidou") Then
-                    Uc_detail1.SetValue(i, "customer_id", BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.str).ToString)
-                    Uc_detail1.SetValue(i, "customer_name", BlankCheckValue(Uc_header1.GetValue(0, "customer_name"), TypeS.str).ToString)
-                    Uc_detail1.SetValue(i, "keisyo", BlankCheckValue(Uc_header1.GetValue(0, "keisyo"), TypeS.str).ToString)
-                    Uc_detail1.SetValue(i, "customer_name2", BlankCheckValue(Uc_header1.GetValue(0, "customer_name2"), TypeS.str).ToString)
-                    Uc_detail1.SetValue(i, "customer_zip", BlankCheckValue(Uc_header1.GetValue(0, "customer_zip"), TypeS.str).ToString)
-                    Uc_detail1.SetValue(i, "customer_add1", BlankCheckValue(Uc_header1.GetValue(0, "customer_add1"), TypeS.str).ToString)
-                    Uc_detail1.SetValue(i, "customer_add2", BlankCheckValue(Uc_header1.GetValue(0, "customer_add2"), TypeS.str).ToString)
-                    Uc_detail1.SetValue(i, "customer_add3", BlankCheckValue(Uc_header1.GetValue(0, "customer_add3"), TypeS.str).ToString)
-                    Uc_detail1.SetValue(i, "customer_fax", BlankCheckValue(Uc_header1.GetValue(0, "customer_fax"), TypeS.str).ToString)
-                    Uc_detail1.SetValue(i, "customer_keitai", BlankCheckValue(Uc_header1.GetValue(0, "customer_keitai"), TypeS.str).ToString)
-                    Uc_detail1.SetValue(i, "customer_tel", BlankCheckValue(Uc_header1.GetValue(0, "customer_tel"), TypeS.str).ToString)
+                    Uc_detail1.SetValue(i, "customer_id", BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.Str).ToString)
+                    Uc_detail1.SetValue(i, "customer_name", BlankCheckValue(Uc_header1.GetValue(0, "customer_name"), TypeS.Str).ToString)
+                    Uc_detail1.SetValue(i, "keisyo", BlankCheckValue(Uc_header1.GetValue(0, "keisyo"), TypeS.Str).ToString)
+                    Uc_detail1.SetValue(i, "customer_name2", BlankCheckValue(Uc_header1.GetValue(0, "customer_name2"), TypeS.Str).ToString)
+                    Uc_detail1.SetValue(i, "customer_zip", BlankCheckValue(Uc_header1.GetValue(0, "customer_zip"), TypeS.Str).ToString)
+                    Uc_detail1.SetValue(i, "customer_add1", BlankCheckValue(Uc_header1.GetValue(0, "customer_add1"), TypeS.Str).ToString)
+                    Uc_detail1.SetValue(i, "customer_add2", BlankCheckValue(Uc_header1.GetValue(0, "customer_add2"), TypeS.Str).ToString)
+                    Uc_detail1.SetValue(i, "customer_add3", BlankCheckValue(Uc_header1.GetValue(0, "customer_add3"), TypeS.Str).ToString)
+                    Uc_detail1.SetValue(i, "customer_fax", BlankCheckValue(Uc_header1.GetValue(0, "customer_fax"), TypeS.Str).ToString)
+                    Uc_detail1.SetValue(i, "customer_keitai", BlankCheckValue(Uc_header1.GetValue(0, "customer_keitai"), TypeS.Str).ToString)
+                    Uc_detail1.SetValue(i, "customer_tel", BlankCheckValue(Uc_header1.GetValue(0, "customer_tel"), TypeS.Str).ToString)
                     ' Only newly filled rows receive ib_Newcust_mode. Matching rows keep theirs
                     ' and keep their own customer_id.
                     Uc_detail1.SetValue(i, "ib_Newcust_mode", ib_Newcust_mode)
                     '隠しデータフィールドの上代わり込み
-                    buydetail_(i).Customer_email = BlankCheckValue(buy_.Customer_email, TypeS.str).ToString
-                    buydetail_(i).Customer_kana = BlankCheckValue(buy_.Customer_kana, TypeS.str).ToString
-                    buydetail_(i).Customer_tel2 = BlankCheckValue(buy_.Customer_tel2, TypeS.str).ToString
+                    buydetail_(i).Customer_email = BlankCheckValue(buy_.Customer_email, TypeS.Str).ToString
+                    buydetail_(i).Customer_kana = BlankCheckValue(buy_.Customer_kana, TypeS.Str).ToString
+                    buydetail_(i).Customer_tel2 = BlankCheckValue(buy_.Customer_tel2, TypeS.Str).ToString
                 End If
 
             Else
                 '以前の依頼者がヘッダーの顧客と同一なら更新対象とする
-                If BlankCheckValue(Uc_detail1.GetValue(i, "customer_id"), TypeS.str).ToString.PadLeft(6, "0") = BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.str).ToString.PadLeft(6, "0") Then
-                    Uc_detail1.SetValue(i, "customer_name", BlankCheckValue(Uc_header1.GetValue(0, "customer_name"), TypeS.str).ToString)
-                    Uc_detail1.SetValue(i, "keisyo", BlankCheckValue(Uc_header1.GetValue(0, "keisyo"), TypeS.str).ToString)
-                    Uc_detail1.SetValue(i, "customer_name2", BlankCheckValue(Uc_header1.GetValue(0, "customer_name2"), TypeS.str).ToString)
-                    Uc_detail1.SetValue(i, "customer_zip", BlankCheckValue(Uc_header1.GetValue(0, "customer_zip"), TypeS.str).ToString)
-                    Uc_detail1.SetValue(i, "customer_add1", BlankCheckValue(Uc_header1.GetValue(0, "customer_add1"), TypeS.str).ToString)
-                    Uc_detail1.SetValue(i, "customer_add2", BlankCheckValue(Uc_header1.GetValue(0, "customer_add2"), TypeS.str).ToString)
-                    Uc_detail1.SetValue(i, "customer_add3", BlankCheckValue(Uc_header1.GetValue(0, "customer_add3"), TypeS.str).ToString)
-                    Uc_detail1.SetValue(i, "customer_fax", BlankCheckValue(Uc_header1.GetValue(0, "customer_fax"), TypeS.str).ToString)
-                    Uc_detail1.SetValue(i, "customer_keitai", BlankCheckValue(Uc_header1.GetValue(0, "customer_keitai"), TypeS.str).ToString)
-                    Uc_detail1.SetValue(i, "customer_tel", BlankCheckValue(Uc_header1.GetValue(0, "customer_tel"), TypeS.str).ToString)
+                If BlankCheckValue(Uc_detail1.GetValue(i, "customer_id"), TypeS.Str).ToString.PadLeft(6, "0") = BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.Str).ToString.PadLeft(6, "0") Then
+                    Uc_detail1.SetValue(i, "customer_name", BlankCheckValue(Uc_header1.GetValue(0, "customer_name"), TypeS.Str).ToString)
+                    Uc_detail1.SetValue(i, "keisyo", BlankCheckValue(Uc_header1.GetValue(0, "keisyo"), TypeS.Str).ToString)
+                    Uc_detail1.SetValue(i, "customer_name2", BlankCheckValue(Uc_header1.GetValue(0, "customer_name2"), TypeS.Str).ToString)
+                    Uc_detail1.SetValue(i, "customer_zip", BlankCheckValue(Uc_header1.GetValue(0, "customer_zip"), TypeS.Str).ToString)
+                    Uc_detail1.SetValue(i, "customer_add1", BlankCheckValue(Uc_header1.GetValue(0, "customer_add1"), TypeS.Str).ToString)
+                    Uc_detail1.SetValue(i, "customer_add2", BlankCheckValue(Uc_header1.GetValue(0, "customer_add2"), TypeS.Str).ToString)
+                    Uc_detail1.SetValue(i, "customer_add3", BlankCheckValue(Uc_header1.GetValue(0, "customer_add3"), TypeS.Str).ToString)
+                    Uc_detail1.SetValue(i, "customer_fax", BlankCheckValue(Uc_header1.GetValue(0, "customer_fax"), TypeS.Str).ToString)
+                    Uc_detail1.SetValue(i, "customer_keitai", BlankCheckValue(Uc_header1.GetValue(0, "customer_keitai"), TypeS.Str).ToString)
+                    Uc_detail1.SetValue(i, "customer_tel", BlankCheckValue(Uc_header1.GetValue(0, "customer_tel"), TypeS.Str).ToString)
 
                     '隠しデータフィールドの上代わり込み
-                    buydetail_(i).Customer_email = BlankCheckValue(buy_.Customer_email, TypeS.str).ToString
-                    buydetail_(i).Customer_kana = BlankCheckValue(buy_.Customer_kana, TypeS.str).ToString
-                    buydetail_(i).Customer_tel2 = BlankCheckValue(buy_.Customer_tel2, TypeS.str).ToString
+                    buydetail_(i).Customer_email = BlankCheckValue(buy_.Customer_email, TypeS.Str).ToString
+                    buydetail_(i).Customer_kana = BlankCheckValue(buy_.Customer_kana, TypeS.Str).ToString
+                    buydetail_(i).Customer_tel2 = BlankCheckValue(buy_.Customer_tel2, TypeS.Str).ToString
 
                 End If
             End If

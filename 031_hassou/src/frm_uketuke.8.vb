@@ -92,9 +92,9 @@ Partial Public Class frm_uketuke
         Dim dr As DataRow
         Dim zip As String = ""
 
-        If BlankCheckValue(Uc_header1.GetValue(0, "customer_zip"), TypeS.NullToBlank) = "" Then
+        If BlankCheckValue(Uc_header1.GetValue(0, "customer_zip"), TypeS.Str) = "" Then
         Else
-            zip = BlankCheckValue(Uc_header1.GetValue(0, "customer_zip"), TypeS.NullToBlank)
+            zip = BlankCheckValue(Uc_header1.GetValue(0, "customer_zip"), TypeS.Str)
         End If
 
         ' Hyphens are stripped before matching, so "123-4567" is looked up as "1234567".
@@ -112,9 +112,9 @@ Partial Public Class frm_uketuke
         If ds.Tables(0).Rows.Count = 1 Then
 
             For Each dr In ds.Tables(0).Rows
-                Uc_header1.SetValue(0, "customer_add1", BlankCheckValue(dr.Item("ken"), TypeS.NullToBlank).ToString)
-                Uc_header1.SetValue(0, "customer_add2", BlankCheckValue(dr.Item("city"), TypeS.NullToBlank).ToString)
-                Uc_header1.SetValue(0, "customer_add3", BlankCheckValue(dr.Item("town"), TypeS.NullToBlank).ToString)
+                Uc_header1.SetValue(0, "customer_add1", BlankCheckValue(dr.Item("ken"), TypeS.Str).ToString)
+                Uc_header1.SetValue(0, "customer_add2", BlankCheckValue(dr.Item("city"), TypeS.Str).ToString)
+                Uc_header1.SetValue(0, "customer_add3", BlankCheckValue(dr.Item("town"), TypeS.Str).ToString)
             Next
 
         ElseIf ds.Tables(0).Rows.Count > 1 Then
@@ -196,10 +196,10 @@ Partial Public Class frm_uketuke
         m_TelNo = ""
 
         ' Only digits are kept, so "03-1234-5678" becomes "0312345678" before the lookup.
-        max = Len(BlankCheckValue(Uc_header1.GetValue(0, "customer_tel"), TypeS.NullToBlank).ToString)
+        max = Len(BlankCheckValue(Uc_header1.GetValue(0, "customer_tel"), TypeS.Str).ToString)
         For li_start = 1 To max
-            If IsNumeric(Mid$(BlankCheckValue(Uc_header1.GetValue(0, "customer_tel"), TypeS.NullToBlank).ToString, li_start, 1)) Then
-                m_TelNo = m_TelNo & Mid$(BlankCheckValue(Uc_header1.GetValue(0, "customer_tel"), TypeS.NullToBlank).ToString, li_start, 1)
+            If IsNumeric(Mid$(BlankCheckValue(Uc_header1.GetValue(0, "customer_tel"), TypeS.Str).ToString, li_start, 1)) Then
+                m_TelNo = m_TelNo & Mid$(BlankCheckValue(Uc_header1.GetValue(0, "customer_tel"), TypeS.Str).ToString, li_start, 1)
             End If
         Next
 
@@ -315,7 +315,7 @@ Partial Public Class frm_uketuke
             is_IraiKen = (CType(sender, ToolStripMenuItem)).Text.Split(" ")(0)
             Uc_header1.SetValue(0, "customer_add1", (CType(sender, ToolStripMenuItem)).Text.Split(" ")(2).ToString)
             ' mae_ken keeps the same index string as the last prefecture chosen.
-            mae_ken = BlankCheckValue(is_IraiKen, TypeS.NullToBlank).ToString
+            mae_ken = BlankCheckValue(is_IraiKen, TypeS.Str).ToString
 
             '初期化
             is_IraiCity = ""
@@ -428,20 +428,20 @@ Partial Public Class frm_uketuke
         End If
 
         'データセット
-        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_name = BlankCheckValue(cust.Customer_name, TypeS.NullToBlank).ToString
-        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).keisyo = BlankCheckValue(cust.keisyo, TypeS.NullToBlank).ToString
-        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_name2 = BlankCheckValue(cust.Customer_name2, TypeS.NullToBlank).ToString
-        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_zip = BlankCheckValue(cust.Customer_zip.Replace("ー", "").Replace("ｰ", ""), TypeS.NullToBlank).ToString
-        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_add1 = BlankCheckValue(cust.Customer_add1, TypeS.NullToBlank).ToString
-        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_add2 = BlankCheckValue(cust.Customer_add2, TypeS.NullToBlank).ToString
-        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_add3 = BlankCheckValue(cust.Customer_add3, TypeS.NullToBlank).ToString
-        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_fax = BlankCheckValue(cust.Customer_fax, TypeS.NullToBlank).ToString
-        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_keitai = BlankCheckValue(cust.Customer_keitai, TypeS.NullToBlank).ToString
-        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_tel = BlankCheckValue(cust.Customer_tel, TypeS.NullToBlank).ToString
-        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_email = BlankCheckValue(cust.Customer_email, TypeS.NullToBlank).ToString 'メール本文対応
-        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_kana = BlankCheckValue(cust.Customer_kana, TypeS.NullToBlank).ToString 'メール本文対応
+        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_name = BlankCheckValue(cust.Customer_name, TypeS.Str).ToString
+        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).keisyo = BlankCheckValue(cust.keisyo, TypeS.Str).ToString
+        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_name2 = BlankCheckValue(cust.Customer_name2, TypeS.Str).ToString
+        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_zip = BlankCheckValue(cust.Customer_zip.Replace("ー", "").Replace("ｰ", ""), TypeS.Str).ToString
+        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_add1 = BlankCheckValue(cust.Customer_add1, TypeS.Str).ToString
+        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_add2 = BlankCheckValue(cust.Customer_add2, TypeS.Str).ToString
+        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_add3 = BlankCheckValue(cust.Customer_add3, TypeS.Str).ToString
+        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_fax = BlankCheckValue(cust.Customer_fax, TypeS.Str).ToString
+        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_keitai = BlankCheckValue(cust.Customer_keitai, TypeS.Str).ToString
+        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_tel = BlankCheckValue(cust.Customer_tel, TypeS.Str).ToString
+        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_email = BlankCheckValue(cust.Customer_email, TypeS.Str).ToString 'メール本文対応
+        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_kana = BlankCheckValue(cust.Customer_kana, TypeS.Str).ToString 'メール本文対応
         'add start 20130930 依頼主カナ追加対応 --------------------------------
-        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_tel2 = BlankCheckValue(cust.Customer_tel2, TypeS.NullToBlank).ToString
+        buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_tel2 = BlankCheckValue(cust.Customer_tel2, TypeS.Str).ToString
         'add end 20130930 -----------------------------------------------------
 
         Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "ib_iraidou", iraidou)
@@ -454,11 +454,11 @@ Partial Public Class frm_uketuke
         ' delivery data and reprices with that id. An unregistered one clears the id and reprices
         ' with an empty id.
         If cust.Customer_id >= 0 Then
-            buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_id = BlankCheckValue(cust.Customer_id, TypeS.NullToBlank).ToString.PadLeft(6, "0")
+            buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_id = BlankCheckValue(cust.Customer_id, TypeS.Str).ToString.PadLeft(6, "0")
             ' The grid gets the id without padding, while buydetail_ keeps the padded form.
-            Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "customer_id", BlankCheckValue(cust.Customer_id, TypeS.NullToBlank))
-            ue_todoke_querycust(CLng(BlankCheckValue(cust.Customer_id, TypeS.NullToBlank)), Uc_detail1.CurrentCellPosition.RowIndex)
-            CustTankaChange(BlankCheckValue(Uc_header1.GetValue(0, "seikyu_cd"), TypeS.NullToBlank).ToString, BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.NullToBlank).ToString, BlankCheckValue(cust.Customer_id, TypeS.NullToBlank).ToString, Uc_detail1.CurrentCellPosition.RowIndex)
+            Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "customer_id", BlankCheckValue(cust.Customer_id, TypeS.Str))
+            ue_todoke_querycust(CLng(BlankCheckValue(cust.Customer_id, TypeS.Str)), Uc_detail1.CurrentCellPosition.RowIndex)
+            CustTankaChange(BlankCheckValue(Uc_header1.GetValue(0, "seikyu_cd"), TypeS.Str).ToString, BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.Str).ToString, BlankCheckValue(cust.Customer_id, TypeS.Str).ToString, Uc_detail1.CurrentCellPosition.RowIndex)
 
         Else
             buydetail_(Uc_detail1.CurrentCellPosition.RowIndex).Customer_id = Nothing
@@ -474,7 +474,7 @@ Partial Public Class frm_uketuke
             Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "customer_keitai", cust.Customer_keitai)
             Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "customer_tel", cust.Customer_tel)
 
-            CustTankaChange(BlankCheckValue(Uc_header1.GetValue(0, "seikyu_cd"), TypeS.NullToBlank).ToString, BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.NullToBlank).ToString, "", Uc_detail1.CurrentCellPosition.RowIndex)
+            CustTankaChange(BlankCheckValue(Uc_header1.GetValue(0, "seikyu_cd"), TypeS.Str).ToString, BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.Str).ToString, "", Uc_detail1.CurrentCellPosition.RowIndex)
 
         End If
         ' Charges are recalculated after CustTankaChange, so they use the price that was just set.

@@ -88,9 +88,9 @@ Partial Public Class frm_uketuke
         Uc_detail1.SetValue(row, "customer_tel", buydetail.Customer_tel)
 
         'ヤマト発送サイズ
-        If CStr(BlankCheckValue(buydetail.yprisize, TypeS.ブランク)).ToString <> "" Then
+        If CStr(BlankCheckValue(buydetail.yprisize, TypeS.Str)).ToString <> "" Then
             ' Blank sizes are stored as Nothing rather than "", so the cell reads as empty.
-            Uc_detail1.SetValue(row, "yprisize", CStr(BlankCheckValue(buydetail.yprisize, TypeS.ブランク)).ToString)
+            Uc_detail1.SetValue(row, "yprisize", CStr(BlankCheckValue(buydetail.yprisize, TypeS.Str)).ToString)
         Else
             Uc_detail1.SetValue(row, "yprisize", Nothing)
         End If
@@ -105,7 +105,7 @@ Partial Public Class frm_uketuke
             ' Counts Shift_JIS bytes, not characters. Full-width characters take two bytes and
             ' half-width ones take one, so 18 bytes is nine full-width or 18 half-width
             ' characters.
-            Dim msbyteCount As Long = System.Text.Encoding.GetEncoding("shift_jis").GetByteCount(BlankCheckValue(buydetail.syohin_name1, TypeS.ブランク))
+            Dim msbyteCount As Long = System.Text.Encoding.GetEncoding("shift_jis").GetByteCount(BlankCheckValue(buydetail.syohin_name1, TypeS.Str))
             ' The name font shrinks only when gs_allSyoVisi is set. Otherwise the normal 9.75pt
             ' font is always used.
             If ClsGloval.gs_allSyoVisi Then
@@ -134,7 +134,7 @@ Partial Public Class frm_uketuke
 
                 ' A button stays yellow while it has no note, and turns royal blue with white text
                 ' once a note exists.
-                If CStr(BlankCheckValue(buydetail.kibo_biko, TypeS.ブランク)).ToString = "" Then
+                If CStr(BlankCheckValue(buydetail.kibo_biko, TypeS.Str)).ToString = "" Then
                     Uc_detail1.Rows(row).Cells("cb_kibo").Style.BackColor = Color.FromArgb(255, 255, 128)
                 Else
 
@@ -142,7 +142,7 @@ Partial Public Class frm_uketuke
                     Uc_detail1.Rows(row).Cells("cb_kibo").Style.ForeColor = Color.White
 
                 End If
-                If CStr(BlankCheckValue(buydetail.jikan_biko, TypeS.ブランク)).ToString = "" Then
+                If CStr(BlankCheckValue(buydetail.jikan_biko, TypeS.Str)).ToString = "" Then
                     Uc_detail1.Rows(row).Cells("cb_jikan").Style.BackColor = Color.FromArgb(255, 255, 128)
                 Else
                     Uc_detail1.Rows(row).Cells("cb_jikan").Style.BackColor = Color.RoyalBlue
@@ -204,7 +204,7 @@ Partial Public Class frm_uketuke
         '商品２名称
         Try
             ' Same sizing rule as product 1.
-            Dim msbyteCount As Long = System.Text.Encoding.GetEncoding("shift_jis").GetByteCount(BlankCheckValue(buydetail.syohin_name2, TypeS.ブランク))
+            Dim msbyteCount As Long = System.Text.Encoding.GetEncoding("shift_jis").GetByteCount(BlankCheckValue(buydetail.syohin_name2, TypeS.Str))
             If ClsGloval.gs_allSyoVisi Then
                 If msbyteCount >= 18 Then
                     Uc_detail1.Rows(row).Cells("syohin_name2").Style.Font = New Font("ＭＳ ゴシック", 7, FontStyle.Regular, GraphicsUnit.Point, CType(128, Byte))
@@ -260,7 +260,7 @@ Partial Public Class frm_uketuke
         '商品３名称
         Try
             ' Same sizing rule as product 1.
-            Dim msbyteCount As Long = System.Text.Encoding.GetEncoding("shift_jis").GetByteCount(BlankCheckValue(buydetail.syohin_name3, TypeS.ブランク))
+            Dim msbyteCount As Long = System.Text.Encoding.GetEncoding("shift_jis").GetByteCount(BlankCheckValue(buydetail.syohin_name3, TypeS.Str))
             If ClsGloval.gs_allSyoVisi Then
                 If msbyteCount >= 18 Then
                     Uc_detail1.Rows(row).Cells("syohin_name3").Style.Font = New Font("MS ゴシック", 7, FontStyle.Regular, GraphicsUnit.Point, CType(128, Byte))
@@ -351,22 +351,22 @@ Partial Public Class frm_uketuke
 
         ' These checks run after the mapping, so they override it. A blank or "0" time always ends
         ' up empty.
-        If CStr(BlankCheckValue(buydetail.kibo_jikan, TypeS.ブランク)).ToString = "" Then
+        If CStr(BlankCheckValue(buydetail.kibo_jikan, TypeS.Str)).ToString = "" Then
             Uc_detail1.SetValue(row, "kibo_jikan", Nothing)
         End If
-        If CStr(BlankCheckValue(buydetail.kibo_jikan, TypeS.ブランク)).ToString = "0" Then
+        If CStr(BlankCheckValue(buydetail.kibo_jikan, TypeS.Str)).ToString = "0" Then
             Uc_detail1.SetValue(row, "kibo_jikan", Nothing)
         End If
         ' Reads back what the cell now holds, so a "0" reaching the cell by any path is also
         ' cleared.
-        If CStr(BlankCheckValue(Uc_detail1.GetValue(row, "kibo_jikan"), TypeS.ブランク)).ToString = "0" Then
+        If CStr(BlankCheckValue(Uc_detail1.GetValue(row, "kibo_jikan"), TypeS.Str)).ToString = "0" Then
             Uc_detail1.SetValue(row, "kibo_jikan", Nothing)
         End If
 
         '-----------------------------------------------------------
         'クール送料
         '-----------------------------------------------------------
-        If CStr(BlankCheckValue(buydetail.coolsoryo, TypeS.ブランク)).ToString = "" Then
+        If CStr(BlankCheckValue(buydetail.coolsoryo, TypeS.Str)).ToString = "" Then
             ' A blank cool fee is shown as "0", so the cell never holds an empty fee.
             Uc_detail1.SetValue(row, "coolsoryo", "0")
         Else
@@ -415,9 +415,9 @@ Partial Public Class frm_uketuke
         '-----------------------------------------------------------
         '印刷部数
         '-----------------------------------------------------------
-        Uc_detail1.SetValue(row, "print_su", BlankCheckValue(buydetail.print_su, TypeS.ブランク_数値02))
+        Uc_detail1.SetValue(row, "print_su", BlankCheckValue(buydetail.print_su, TypeS.Num))
         ' The small-parcel print count is filled even when its cell is locked below.
-        Uc_detail1.SetValue(row, "print_su_koguti", BlankCheckValue(buydetail.print_su_koguti, TypeS.ブランク_数値02))
+        Uc_detail1.SetValue(row, "print_su_koguti", BlankCheckValue(buydetail.print_su_koguti, TypeS.Num))
         '-----------------------------------------------------------
         'のし
         '-----------------------------------------------------------
@@ -457,32 +457,32 @@ Partial Public Class frm_uketuke
         '-----------------------------------------------------------
         'is_重量１
         '-----------------------------------------------------------
-        Uc_detail1.SetValue(row, "is_juryo1", Convert.ToDecimal(BlankCheckValue(buydetail.juryo1, TypeS.ブランク_数値03)))
+        Uc_detail1.SetValue(row, "is_juryo1", Convert.ToDecimal(BlankCheckValue(buydetail.juryo1, TypeS.Num)))
         '-----------------------------------------------------------
         'is_重量２
         '-----------------------------------------------------------
-        Uc_detail1.SetValue(row, "is_juryo2", Convert.ToDecimal(BlankCheckValue(buydetail.juryo2, TypeS.ブランク_数値03)))
+        Uc_detail1.SetValue(row, "is_juryo2", Convert.ToDecimal(BlankCheckValue(buydetail.juryo2, TypeS.Num)))
         '-----------------------------------------------------------
         'is_重量３
         '-----------------------------------------------------------
-        Uc_detail1.SetValue(row, "is_juryo3", Convert.ToDecimal(BlankCheckValue(buydetail.juryo3, TypeS.ブランク_数値03)))
+        Uc_detail1.SetValue(row, "is_juryo3", Convert.ToDecimal(BlankCheckValue(buydetail.juryo3, TypeS.Num)))
         '-----------------------------------------------------------
         'is_送料明細書コード１
         '-----------------------------------------------------------
-        Uc_detail1.SetValue(row, "is_soryoGroup1", CStr(BlankCheckValue(buydetail.group1, TypeS.ブランク)).ToString)
+        Uc_detail1.SetValue(row, "is_soryoGroup1", CStr(BlankCheckValue(buydetail.group1, TypeS.Str)).ToString)
         '-----------------------------------------------------------
         'is_送料明細書コード2
         '-----------------------------------------------------------
-        Uc_detail1.SetValue(row, "is_soryoGroup2", CStr(BlankCheckValue(buydetail.group2, TypeS.ブランク)).ToString)
+        Uc_detail1.SetValue(row, "is_soryoGroup2", CStr(BlankCheckValue(buydetail.group2, TypeS.Str)).ToString)
         '-----------------------------------------------------------
         'is_送料明細書コード3
         '-----------------------------------------------------------
-        Uc_detail1.SetValue(row, "is_soryoGroup3", CStr(BlankCheckValue(buydetail.group3, TypeS.ブランク)).ToString)
+        Uc_detail1.SetValue(row, "is_soryoGroup3", CStr(BlankCheckValue(buydetail.group3, TypeS.Str)).ToString)
 
         '-----------------------------------------------------------
         'is_小口送り状種類
         '-----------------------------------------------------------
-        Uc_detail1.SetValue(row, "is_koguti", CStr(BlankCheckValue(buydetail.KogutiDentype, TypeS.ブランク)).ToString)
+        Uc_detail1.SetValue(row, "is_koguti", CStr(BlankCheckValue(buydetail.KogutiDentype, TypeS.Str)).ToString)
 
         ' Nothing also counts as "" in this comparison, so the small-parcel print count is
         ' editable only when a small-parcel label type is actually set.

@@ -31,16 +31,16 @@ Partial Public Class frm_uketuke
 
     Private Sub SearchtodokeZip()
         Dim row As Integer = Uc_detail1.CurrentCellPosition.RowIndex
-        Dim zip As String = BlankCheckValue(Uc_detail1.GetValue(row, "customer_zip"), TypeS.NullToBlank).ToString.Replace("-", "")
+        Dim zip As String = BlankCheckValue(Uc_detail1.GetValue(row, "customer_zip"), TypeS.Str).ToString.Replace("-", "")
         Dim ds As New DataSet
         If MySqlSelect(" Select zip, ken, city, town FROM ZIP where zip = '" & zip.Replace("'", "''") & "'", ds, True) = False Then
             Exit Sub
         End If
         If ds.Tables(0).Rows.Count = 1 Then
             Dim dr As DataRow = ds.Tables(0).Rows(0)
-            Uc_detail1.SetValue(row, "customer_add1", BlankCheckValue(dr.Item("ken"), TypeS.NullToBlank).ToString)
-            Uc_detail1.SetValue(row, "customer_add2", BlankCheckValue(dr.Item("city"), TypeS.NullToBlank).ToString)
-            Uc_detail1.SetValue(row, "customer_add3", BlankCheckValue(dr.Item("town"), TypeS.NullToBlank).ToString)
+            Uc_detail1.SetValue(row, "customer_add1", BlankCheckValue(dr.Item("ken"), TypeS.Str).ToString)
+            Uc_detail1.SetValue(row, "customer_add2", BlankCheckValue(dr.Item("city"), TypeS.Str).ToString)
+            Uc_detail1.SetValue(row, "customer_add3", BlankCheckValue(dr.Item("town"), TypeS.Str).ToString)
             ue_calcsoryo(row)
         ElseIf ds.Tables(0).Rows.Count > 1 Then
             Dim frm As New PremiumCmnForm.frm_lookupzip
@@ -55,16 +55,16 @@ Partial Public Class frm_uketuke
 
     Private Sub SearchReversetodokeZip()
         Dim row As Integer = Uc_detail1.CurrentCellPosition.RowIndex
-        If BlankCheckValue(Uc_detail1.GetValue(row, "customer_add1"), TypeS.NullToBlank).ToString = "" Then
+        If BlankCheckValue(Uc_detail1.GetValue(row, "customer_add1"), TypeS.Str).ToString = "" Then
             MessageBox.Show("県を指定してください。")
             Uc_detail1.CurrentCellPosition = New GrapeCity.Win.MultiRow.CellPosition(row, "customer_add1")
             Exit Sub
         End If
         Dim frm As New PremiumCmnForm.frm_lookupzip
         frm.SetValue(ClsGloval)
-        frm.is_zip = BlankCheckValue(Uc_detail1.GetValue(row, "customer_zip"), TypeS.NullToBlank).ToString
-        frm.is_ken = BlankCheckValue(Uc_detail1.GetValue(row, "customer_add1"), TypeS.NullToBlank).ToString
-        frm.is_add1 = BlankCheckValue(Uc_detail1.GetValue(row, "customer_add2"), TypeS.NullToBlank).ToString
+        frm.is_zip = BlankCheckValue(Uc_detail1.GetValue(row, "customer_zip"), TypeS.Str).ToString
+        frm.is_ken = BlankCheckValue(Uc_detail1.GetValue(row, "customer_add1"), TypeS.Str).ToString
+        frm.is_add1 = BlankCheckValue(Uc_detail1.GetValue(row, "customer_add2"), TypeS.Str).ToString
         AddHandler frm.SelectZip, AddressOf SelecttodokeZip
         frm.ShowDialog()
     End Sub
@@ -93,7 +93,7 @@ Partial Public Class frm_uketuke
         If Not CBool(Uc_detail1.GetValue(row, "ib_Newcust_mode")) Then
             Exit Sub
         End If
-        Dim tel As String = BlankCheckValue(Uc_detail1.GetValue(row, "customer_tel"), TypeS.NullToBlank).ToString.Replace("-", "")
+        Dim tel As String = BlankCheckValue(Uc_detail1.GetValue(row, "customer_tel"), TypeS.Str).ToString.Replace("-", "")
         If tel = "" Then Exit Sub
         Dim ds As New DataSet
         Dim sql As String = "SELECT Customer_id FROM Customer WHERE replace(Customer_tel,'-','') = '" & tel.Replace("'", "''") & "' and company_cd = '" & ClsGloval.gs_company & "'"
@@ -105,7 +105,7 @@ Partial Public Class frm_uketuke
     End Sub
 
     Private Sub Serch4todokeTel(ByVal row As Integer)
-        Dim 下4桁 As String = BlankCheckValue(Uc_detail1.GetValue(row, "tel4"), TypeS.NullToBlank).ToString
+        Dim 下4桁 As String = BlankCheckValue(Uc_detail1.GetValue(row, "tel4"), TypeS.Str).ToString
         If 下4桁 = "" Then Exit Sub
         Dim 下4桁sql As String = 下4桁.Replace("'", "''")
         Dim n As String = 下4桁.Length.ToString()
@@ -143,7 +143,7 @@ Partial Public Class frm_uketuke
 
     Private Sub Get_todokeken(ByRef p_Option As Short)
         Dim row As Integer = Uc_detail1.CurrentCellPosition.RowIndex
-        Dim tel As String = BlankCheckValue(Uc_detail1.GetValue(row, "customer_tel"), TypeS.NullToBlank).ToString
+        Dim tel As String = BlankCheckValue(Uc_detail1.GetValue(row, "customer_tel"), TypeS.Str).ToString
         OpenZipDB()
         m_TelNo = ""
         For Each c As Char In tel

@@ -126,7 +126,7 @@ Partial Public Class frm_uketuke
 
     Private Sub ue_LookupSyohin(Optional ByVal data As String = "", Optional ByVal kbn As Integer = 1)
         Dim row As Integer = Uc_detail1.CurrentCellPosition.RowIndex
-        If CBool(BlankCheckValue(Uc_detail1.GetValue(row, "is_kumi" & kbn.ToString), TypeS.NullToBlank) = "True") Then
+        If CBool(BlankCheckValue(Uc_detail1.GetValue(row, "is_kumi" & kbn.ToString), TypeS.Str) = "True") Then
             ue_lookupUtiwake(kbn.ToString, data)
             Exit Sub
         End If
@@ -134,7 +134,7 @@ Partial Public Class frm_uketuke
         Dim wFrm As New PremiumCmnForm.Frm_lookup_syohin
         wFrm.SetValue(ClsGloval)
         wFrm.is_cd = data
-        wFrm.is_custcd = BlankCheckValue(Uc_detail1.GetValue(row, "customer_id"), TypeS.NullToBlank).ToString
+        wFrm.is_custcd = BlankCheckValue(Uc_detail1.GetValue(row, "customer_id"), TypeS.Str).ToString
         Select Case kbn
             Case 1
                 AddHandler wFrm.Click_Syohin, AddressOf Select_Syohin1

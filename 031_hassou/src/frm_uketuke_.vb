@@ -36,7 +36,7 @@ Partial Public Class frm_uketuke
                 Return False
             End If
             '請求書対象の場合は請求書作成
-            If ((BlankCheckValue(buy_.seikyu_taisyo_flg, TypeS.TEXT)).ToString <> "1") And (((BlankCheckValue(buy_.seikyu_no, TypeS.TEXT)).ToString.Replace("0", "")) = "") Then
+            If ((BlankCheckValue(buy_.seikyu_taisyo_flg, TypeS.Str)).ToString <> "1") And (((BlankCheckValue(buy_.seikyu_no, TypeS.Str)).ToString.Replace("0", "")) = "") Then
                 '請求書番号の採番
                 Dim denno As Long
                 ' An invoice is issued only when seikyu_taisyo_flg is not "1" and seikyu_no is
@@ -87,7 +87,7 @@ Partial Public Class frm_uketuke
         End If
 
         ' The total is read from the detail grid footer, so it reflects the rows on screen.
-        Dim l_total As Long = BlankCheckValue(Uc_detail1.ColumnFooters(0).Cells("sum_total").Value, TypeS.NUMERIC)
+        Dim l_total As Long = BlankCheckValue(Uc_detail1.ColumnFooters(0).Cells("sum_total").Value, TypeS.Num)
 
         ' This runs for both new and updated headers.
         If cls.seikyu_update(buy_, l_total, con, tx) = False Then
@@ -103,30 +103,30 @@ Partial Public Class frm_uketuke
         buy_.koshin_dt = Date.Now.ToString("yyyy/MM/dd HH:mm:ss")
         ' A non-blank ID is zero-padded to six digits, so "42" becomes "000042". A blank ID
         ' becomes Nothing.
-        If (BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.TEXT)).ToString <> "" Then
+        If (BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.Str)).ToString <> "" Then
             'ゼロ埋め
-            buy_.Customer_id = (BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.TEXT)).ToString.PadLeft(6, "0"c)
+            buy_.Customer_id = (BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.Str)).ToString.PadLeft(6, "0"c)
         Else
             buy_.Customer_id = Nothing
         End If
-        buy_.Customer_name = (BlankCheckValue(Uc_header1.GetValue(0, "customer_name"), TypeS.TEXT)).ToString
-        buy_.keisyo = (BlankCheckValue(Uc_header1.GetValue(0, "keisyo"), TypeS.TEXT)).ToString
-        buy_.Customer_name2 = (BlankCheckValue(Uc_header1.GetValue(0, "customer_name2"), TypeS.TEXT)).ToString
+        buy_.Customer_name = (BlankCheckValue(Uc_header1.GetValue(0, "customer_name"), TypeS.Str)).ToString
+        buy_.keisyo = (BlankCheckValue(Uc_header1.GetValue(0, "keisyo"), TypeS.Str)).ToString
+        buy_.Customer_name2 = (BlankCheckValue(Uc_header1.GetValue(0, "customer_name2"), TypeS.Str)).ToString
         Try
             ' This removes the ASCII hyphen and both long-vowel marks, so "123-4567" becomes
             ' "1234567". Any failure leaves the postal code empty.
-            buy_.Customer_zip = (BlankCheckValue(Uc_header1.GetValue(0, "customer_zip"), TypeS.TEXT)).ToString.Replace("-", "").Replace("ー", "").Replace("ｰ", "")
+            buy_.Customer_zip = (BlankCheckValue(Uc_header1.GetValue(0, "customer_zip"), TypeS.Str)).ToString.Replace("-", "").Replace("ー", "").Replace("ｰ", "")
         Catch ex As Exception
             buy_.Customer_zip = ""
         End Try
-        buy_.Customer_add1 = (BlankCheckValue(Uc_header1.GetValue(0, "customer_add1"), TypeS.TEXT)).ToString
-        buy_.Customer_add2 = (BlankCheckValue(Uc_header1.GetValue(0, "customer_add2"), TypeS.TEXT)).ToString
-        buy_.Customer_add3 = (BlankCheckValue(Uc_header1.GetValue(0, "customer_add3"), TypeS.TEXT)).ToString
-        buy_.Customer_fax = (BlankCheckValue(Uc_header1.GetValue(0, "customer_fax"), TypeS.TEXT)).ToString
-        buy_.Customer_keitai = (BlankCheckValue(Uc_header1.GetValue(0, "customer_keitai"), TypeS.TEXT)).ToString
-        buy_.Customer_tel = (BlankCheckValue(Uc_header1.GetValue(0, "customer_tel"), TypeS.TEXT)).ToString
+        buy_.Customer_add1 = (BlankCheckValue(Uc_header1.GetValue(0, "customer_add1"), TypeS.Str)).ToString
+        buy_.Customer_add2 = (BlankCheckValue(Uc_header1.GetValue(0, "customer_add2"), TypeS.Str)).ToString
+        buy_.Customer_add3 = (BlankCheckValue(Uc_header1.GetValue(0, "customer_add3"), TypeS.Str)).ToString
+        buy_.Customer_fax = (BlankCheckValue(Uc_header1.GetValue(0, "customer_fax"), TypeS.Str)).ToString
+        buy_.Customer_keitai = (BlankCheckValue(Uc_header1.GetValue(0, "customer_keitai"), TypeS.Str)).ToString
+        buy_.Customer_tel = (BlankCheckValue(Uc_header1.GetValue(0, "customer_tel"), TypeS.Str)).ToString
 
-        buy_.biko = (BlankCheckValue(Uc_header1.GetValue(0, "biko"), TypeS.TEXT)).ToString
+        buy_.biko = (BlankCheckValue(Uc_header1.GetValue(0, "biko"), TypeS.Str)).ToString
         ' The checkbox is stored as "1" or "0".
         If Uc_header1.GetValue(0, "tyui_flg") = True Then
             buy_.tyui_flg = "1"
@@ -134,12 +134,12 @@ Partial Public Class frm_uketuke
             buy_.tyui_flg = "0"
         End If
 
-        buy_.seikyu_cd = (BlankCheckValue(Uc_header1.GetValue(0, "seikyu_cd"), TypeS.TEXT)).ToString
-        buy_.seikyu_taisyo_flg = (BlankCheckValue(Uc_header1.GetValue(0, "seikyu_taisyo_flg"), TypeS.TEXT)).ToString
+        buy_.seikyu_cd = (BlankCheckValue(Uc_header1.GetValue(0, "seikyu_cd"), TypeS.Str)).ToString
+        buy_.seikyu_taisyo_flg = (BlankCheckValue(Uc_header1.GetValue(0, "seikyu_taisyo_flg"), TypeS.Str)).ToString
 
-        buy_.seikyu_no = (BlankCheckValue(Uc_header1.GetValue(0, "seikyu_no"), TypeS.TEXT)).ToString
+        buy_.seikyu_no = (BlankCheckValue(Uc_header1.GetValue(0, "seikyu_no"), TypeS.Str)).ToString
 
-        buy_.snyukindt = (BlankCheckValue(Uc_header1.GetValue(0, "snyukindt"), TypeS.TEXT)).ToString
+        buy_.snyukindt = (BlankCheckValue(Uc_header1.GetValue(0, "snyukindt"), TypeS.Str)).ToString
 
         buy_.nyukin_cd = Uc_header1.GetValue(0, "nyukin_name")
         Dim l_str As String = buy_.Customer_id, l_str2 As String = buy_.seikyu_cd
@@ -147,7 +147,7 @@ Partial Public Class frm_uketuke
         ' Both codes are compared padded to six digits and joined with their names. If they match,
         ' the billing party is the customer itself and seikyu_cd gets the padded customer ID. For
         ' example, customer_id "000012" with seikyu_cd "12" and the same name gives "000012".
-        If (l_str & buy_.Customer_name) = (l_str2 & (BlankCheckValue(Uc_header1.GetValue(0, "seikyu_name"), TypeS.TEXT)).ToString) Then
+        If (l_str & buy_.Customer_name) = (l_str2 & (BlankCheckValue(Uc_header1.GetValue(0, "seikyu_name"), TypeS.Str)).ToString) Then
             'seikyu_cd
             buy_.seikyu_cd = buy_.Customer_id
         Else
@@ -213,21 +213,21 @@ Partial Public Class frm_uketuke
             End If
 
             Dim closcustomer As New cls.Cls_customer
-            closcustomer.Cname = (BlankCheckValue(cust_.Customer_name, TypeS.TEXT)).ToString
-            closcustomer.Cname2 = (BlankCheckValue(cust_.Customer_name2, TypeS.TEXT)).ToString
-            closcustomer.Cadd1 = (BlankCheckValue(cust_.Customer_add1, TypeS.TEXT)).ToString
-            closcustomer.Cadd2 = (BlankCheckValue(cust_.Customer_add2, TypeS.TEXT)).ToString
-            closcustomer.Cadd3 = (BlankCheckValue(cust_.Customer_add3, TypeS.TEXT)).ToString
-            closcustomer.Ctel = (BlankCheckValue(cust_.Customer_tel, TypeS.TEXT)).ToString
+            closcustomer.Cname = (BlankCheckValue(cust_.Customer_name, TypeS.Str)).ToString
+            closcustomer.Cname2 = (BlankCheckValue(cust_.Customer_name2, TypeS.Str)).ToString
+            closcustomer.Cadd1 = (BlankCheckValue(cust_.Customer_add1, TypeS.Str)).ToString
+            closcustomer.Cadd2 = (BlankCheckValue(cust_.Customer_add2, TypeS.Str)).ToString
+            closcustomer.Cadd3 = (BlankCheckValue(cust_.Customer_add3, TypeS.Str)).ToString
+            closcustomer.Ctel = (BlankCheckValue(cust_.Customer_tel, TypeS.Str)).ToString
             Try
-                closcustomer.Czip = (BlankCheckValue(cust_.Customer_zip, TypeS.TEXT)).ToString.Replace("-", "").Replace("ー", "").Replace("ｰ", "")
+                closcustomer.Czip = (BlankCheckValue(cust_.Customer_zip, TypeS.Str)).ToString.Replace("-", "").Replace("ー", "").Replace("ｰ", "")
             Catch ex As Exception
                 closcustomer.Czip = ""
             End Try
 
-            closcustomer.Cfax = (BlankCheckValue(cust_.Customer_fax, TypeS.TEXT)).ToString
-            closcustomer.Ckeitai = (BlankCheckValue(cust_.Customer_keitai, TypeS.TEXT)).ToString
-            closcustomer.Ckeisyo = (BlankCheckValue(cust_.keisyo, TypeS.TEXT)).ToString
+            closcustomer.Cfax = (BlankCheckValue(cust_.Customer_fax, TypeS.Str)).ToString
+            closcustomer.Ckeitai = (BlankCheckValue(cust_.Customer_keitai, TypeS.Str)).ToString
+            closcustomer.Ckeisyo = (BlankCheckValue(cust_.keisyo, TypeS.Str)).ToString
 
 
             ' New customers get fixed defaults: Crecflg "1", billing and sending flags "0".

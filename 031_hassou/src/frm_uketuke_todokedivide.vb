@@ -42,7 +42,7 @@ Partial Public Class frm_uketuke
         End Try
         Dim su1flg As String = "0"
         For Each r As DataRow In ds.Tables(0).Rows
-            If Convert.ToDecimal(BlankCheckValue(r("suryo"), TypeS.TypeDecimal)) = 1 Then
+            If Convert.ToDecimal(BlankCheckValue(r("suryo"), TypeS.Num)) = 1 Then
                 su1flg = "1"
             Else
                 su1flg = "0"
@@ -182,8 +182,8 @@ Partial Public Class frm_uketuke
 
             ' An invoice is created only when seikyu_taisyo_flg is not "1" and seikyu_no is blank
             ' or all zeros. "000" counts as no number.
-            If BlankCheckValue(newbuy.seikyu_taisyo_flg, TypeS.TypeString).ToString <> "1" And _
-            BlankCheckValue(newbuy.seikyu_no, TypeS.TypeString).ToString.Replace("0", "") = "" Then
+            If BlankCheckValue(newbuy.seikyu_taisyo_flg, TypeS.Str).ToString <> "1" And _
+            BlankCheckValue(newbuy.seikyu_no, TypeS.Str).ToString.Replace("0", "") = "" Then
 
                 ' The new invoice number is taken inside the same transaction.
                 If f_get_denno("se", "se", "請求書番号", seikyuno, newbuy.company_cd, "2", cn, tx) = False Then
@@ -213,7 +213,7 @@ Partial Public Class frm_uketuke
 
 
             '請求書分割の時に何も動作しないのを修正（8/24）
-            Dim total As Long = BlankCheckValue(Uc_detail1.ColumnFooters.Item(0).Cells("sum_total").Value, TypeS.TypeInt64)
+            Dim total As Long = BlankCheckValue(Uc_detail1.ColumnFooters.Item(0).Cells("sum_total").Value, TypeS.Num)
 
             '合計を更新する
             If cls.seikyu_update(newbuy, total, cn, tx) = False Then

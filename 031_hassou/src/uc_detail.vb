@@ -384,20 +384,20 @@ Public Class uc_detail
         End If
         Dim cust2 As New str_buydetail
 
-        cust2.Customer_id = BlankCheckValue(cust.Customer_id, TypeS.KeyS).ToString.PadLeft(6, "0"c)
-        cust2.Customer_name = BlankCheckValue(cust.Customer_name, TypeS.KeyS).ToString
-        cust2.keisyo = BlankCheckValue(cust.keisyo, TypeS.KeyS).ToString
-        cust2.Customer_name2 = BlankCheckValue(cust.Customer_name2, TypeS.KeyS).ToString
-        cust2.Customer_zip = BlankCheckValue(cust.Customer_zip, TypeS.KeyS).ToString
-        cust2.Customer_add1 = BlankCheckValue(cust.Customer_add1, TypeS.KeyS).ToString
-        cust2.Customer_add2 = BlankCheckValue(cust.Customer_add2, TypeS.KeyS).ToString
-        cust2.Customer_add3 = BlankCheckValue(cust.Customer_add3, TypeS.KeyS).ToString
-        cust2.Customer_fax = BlankCheckValue(cust.Customer_fax, TypeS.KeyS).ToString
-        cust2.Customer_keitai = BlankCheckValue(cust.Customer_keitai, TypeS.KeyS).ToString
-        cust2.Customer_tel = BlankCheckValue(cust.Customer_tel, TypeS.KeyS).ToString
-        cust2.Customer_email = BlankCheckValue(cust.Customer_email, TypeS.KeyS).ToString
-        cust2.Customer_kana = BlankCheckValue(cust.Customer_kana, TypeS.KeyS).ToString
-        cust2.Customer_tel2 = BlankCheckValue(cust.Customer_tel2, TypeS.KeyS).ToString
+        cust2.Customer_id = BlankCheckValue(cust.Customer_id, TypeS.Str).ToString.PadLeft(6, "0"c)
+        cust2.Customer_name = BlankCheckValue(cust.Customer_name, TypeS.Str).ToString
+        cust2.keisyo = BlankCheckValue(cust.keisyo, TypeS.Str).ToString
+        cust2.Customer_name2 = BlankCheckValue(cust.Customer_name2, TypeS.Str).ToString
+        cust2.Customer_zip = BlankCheckValue(cust.Customer_zip, TypeS.Str).ToString
+        cust2.Customer_add1 = BlankCheckValue(cust.Customer_add1, TypeS.Str).ToString
+        cust2.Customer_add2 = BlankCheckValue(cust.Customer_add2, TypeS.Str).ToString
+        cust2.Customer_add3 = BlankCheckValue(cust.Customer_add3, TypeS.Str).ToString
+        cust2.Customer_fax = BlankCheckValue(cust.Customer_fax, TypeS.Str).ToString
+        cust2.Customer_keitai = BlankCheckValue(cust.Customer_keitai, TypeS.Str).ToString
+        cust2.Customer_tel = BlankCheckValue(cust.Customer_tel, TypeS.Str).ToString
+        cust2.Customer_email = BlankCheckValue(cust.Customer_email, TypeS.Str).ToString
+        cust2.Customer_kana = BlankCheckValue(cust.Customer_kana, TypeS.Str).ToString
+        cust2.Customer_tel2 = BlankCheckValue(cust.Customer_tel2, TypeS.Str).ToString
         Row.Ue_CopyCust(cust2, iraidou)
 
         pnl_main.ResumeLayout(True)
@@ -740,20 +740,20 @@ Public Class uc_detail
                 ' The first customer returned always goes into the row that was clicked.
                 If i = il_ClickNewRow - 1 Then
                     ' PadLeft makes the id at least 6 characters. Example: "123" becomes "000123".
-                    cust2.Customer_id = BlankCheckValue(cust.Customer_id, TypeS.KeyS).ToString.PadLeft(6, "0"c)
-                    cust2.Customer_name = BlankCheckValue(cust.Customer_name, TypeS.KeyS).ToString
-                    cust2.keisyo = BlankCheckValue(cust.keisyo, TypeS.KeyS).ToString
-                    cust2.Customer_name2 = BlankCheckValue(cust.Customer_name2, TypeS.KeyS).ToString
-                    cust2.Customer_zip = BlankCheckValue(cust.Customer_zip, TypeS.KeyS).ToString
-                    cust2.Customer_add1 = BlankCheckValue(cust.Customer_add1, TypeS.KeyS).ToString
-                    cust2.Customer_add2 = BlankCheckValue(cust.Customer_add2, TypeS.KeyS).ToString
-                    cust2.Customer_add3 = BlankCheckValue(cust.Customer_add3, TypeS.KeyS).ToString
-                    cust2.Customer_fax = BlankCheckValue(cust.Customer_fax, TypeS.KeyS).ToString
-                    cust2.Customer_keitai = BlankCheckValue(cust.Customer_keitai, TypeS.KeyS).ToString
-                    cust2.Customer_tel = BlankCheckValue(cust.Customer_tel, TypeS.KeyS).ToString
-                    cust2.Customer_email = BlankCheckValue(cust.Customer_email, TypeS.KeyS).ToString
-                    cust2.Customer_kana = BlankCheckValue(cust.Customer_kana, TypeS.KeyS).ToString
-                    cust2.Customer_tel2 = BlankCheckValue(cust.Customer_tel2, TypeS.KeyS).ToString
+                    cust2.Customer_id = BlankCheckValue(cust.Customer_id, TypeS.Str).ToString.PadLeft(6, "0"c)
+                    cust2.Customer_name = BlankCheckValue(cust.Customer_name, TypeS.Str).ToString
+                    cust2.keisyo = BlankCheckValue(cust.keisyo, TypeS.Str).ToString
+                    cust2.Customer_name2 = BlankCheckValue(cust.Customer_name2, TypeS.Str).ToString
+                    cust2.Customer_zip = BlankCheckValue(cust.Customer_zip, TypeS.Str).ToString
+                    cust2.Customer_add1 = BlankCheckValue(cust.Customer_add1, TypeS.Str).ToString
+                    cust2.Customer_add2 = BlankCheckValue(cust.Customer_add2, TypeS.Str).ToString
+                    cust2.Customer_add3 = BlankCheckValue(cust.Customer_add3, TypeS.Str).ToString
+                    cust2.Customer_fax = BlankCheckValue(cust.Customer_fax, TypeS.Str).ToString
+                    cust2.Customer_keitai = BlankCheckValue(cust.Customer_keitai, TypeS.Str).ToString
+                    cust2.Customer_tel = BlankCheckValue(cust.Customer_tel, TypeS.Str).ToString
+                    cust2.Customer_email = BlankCheckValue(cust.Customer_email, TypeS.Str).ToString
+                    cust2.Customer_kana = BlankCheckValue(cust.Customer_kana, TypeS.Str).ToString
+                    cust2.Customer_tel2 = BlankCheckValue(cust.Customer_tel2, TypeS.Str).ToString
                     detailrow(i).Ue_CopyCust(cust2, False)
                     point = True
                 Else
@@ -763,20 +763,20 @@ Public Class uc_detail
                         For j = i To detailrow.Count - 1
                             If detailrow(j).CustId = "000000" Then
 
-                                cust2.Customer_id = BlankCheckValue(cust.Customer_id, TypeS.KeyS).ToString.PadLeft(6, "0"c)
-                                cust2.Customer_name = BlankCheckValue(cust.Customer_name, TypeS.KeyS).ToString
-                                cust2.keisyo = BlankCheckValue(cust.keisyo, TypeS.KeyS).ToString
-                                cust2.Customer_name2 = BlankCheckValue(cust.Customer_name2, TypeS.KeyS).ToString
-                                cust2.Customer_zip = BlankCheckValue(cust.Customer_zip, TypeS.KeyS).ToString
-                                cust2.Customer_add1 = BlankCheckValue(cust.Customer_add1, TypeS.KeyS).ToString
-                                cust2.Customer_add2 = BlankCheckValue(cust.Customer_add2, TypeS.KeyS).ToString
-                                cust2.Customer_add3 = BlankCheckValue(cust.Customer_add3, TypeS.KeyS).ToString
-                                cust2.Customer_fax = BlankCheckValue(cust.Customer_fax, TypeS.KeyS).ToString
-                                cust2.Customer_keitai = BlankCheckValue(cust.Customer_keitai, TypeS.KeyS).ToString
-                                cust2.Customer_tel = BlankCheckValue(cust.Customer_tel, TypeS.KeyS).ToString
-                                cust2.Customer_email = BlankCheckValue(cust.Customer_email, TypeS.KeyS).ToString
-                                cust2.Customer_kana = BlankCheckValue(cust.Customer_kana, TypeS.KeyS).ToString
-                                cust2.Customer_tel2 = BlankCheckValue(cust.Customer_tel2, TypeS.KeyS).ToString
+                                cust2.Customer_id = BlankCheckValue(cust.Customer_id, TypeS.Str).ToString.PadLeft(6, "0"c)
+                                cust2.Customer_name = BlankCheckValue(cust.Customer_name, TypeS.Str).ToString
+                                cust2.keisyo = BlankCheckValue(cust.keisyo, TypeS.Str).ToString
+                                cust2.Customer_name2 = BlankCheckValue(cust.Customer_name2, TypeS.Str).ToString
+                                cust2.Customer_zip = BlankCheckValue(cust.Customer_zip, TypeS.Str).ToString
+                                cust2.Customer_add1 = BlankCheckValue(cust.Customer_add1, TypeS.Str).ToString
+                                cust2.Customer_add2 = BlankCheckValue(cust.Customer_add2, TypeS.Str).ToString
+                                cust2.Customer_add3 = BlankCheckValue(cust.Customer_add3, TypeS.Str).ToString
+                                cust2.Customer_fax = BlankCheckValue(cust.Customer_fax, TypeS.Str).ToString
+                                cust2.Customer_keitai = BlankCheckValue(cust.Customer_keitai, TypeS.Str).ToString
+                                cust2.Customer_tel = BlankCheckValue(cust.Customer_tel, TypeS.Str).ToString
+                                cust2.Customer_email = BlankCheckValue(cust.Customer_email, TypeS.Str).ToString
+                                cust2.Customer_kana = BlankCheckValue(cust.Customer_kana, TypeS.Str).ToString
+                                cust2.Customer_tel2 = BlankCheckValue(cust.Customer_tel2, TypeS.Str).ToString
                                 detailrow(j).Ue_CopyCust(cust2, False)
                                 point = True
                                 Exit For

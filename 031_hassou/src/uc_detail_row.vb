@@ -49,7 +49,7 @@ Public Class uc_detail_row
             If Uc_todoke1.ib_Newcust_mode = True Then
                 Return "NewCust"
             Else
-                Return cmn.cmnModule.BlankCheckValue(Uc_todoke1.CustData.Customer_id, cmn.cmnModule.TypeS.type_s)
+                Return cmn.cmnModule.BlankCheckValue(Uc_todoke1.CustData.Customer_id, cmn.cmnModule.TypeS.Str)
 
             End If
 
@@ -196,19 +196,19 @@ Public Class uc_detail_row
         If ib_iraidou Then
             Dim b1 As New cls.str_buydetail
             b1.Customer_id = buy.Customer_id
-            b1.Customer_name = cmn.cmnModule.BlankCheckValue(buy.Customer_name, cmn.cmnModule.TypeS.type_s).ToString
-            b1.keisyo = cmn.cmnModule.BlankCheckValue(buy.keisyo, cmn.cmnModule.TypeS.type_s).ToString
-            b1.Customer_name2 = cmn.cmnModule.BlankCheckValue(buy.Customer_name2, cmn.cmnModule.TypeS.type_s).ToString
-            b1.Customer_zip = cmn.cmnModule.BlankCheckValue(buy.Customer_zip, cmn.cmnModule.TypeS.type_s).ToString
-            b1.Customer_add1 = cmn.cmnModule.BlankCheckValue(buy.Customer_add1, cmn.cmnModule.TypeS.type_s).ToString
-            b1.Customer_add2 = cmn.cmnModule.BlankCheckValue(buy.Customer_add2, cmn.cmnModule.TypeS.type_s).ToString
-            b1.Customer_add3 = cmn.cmnModule.BlankCheckValue(buy.Customer_add3, cmn.cmnModule.TypeS.type_s).ToString
-            b1.Customer_fax = cmn.cmnModule.BlankCheckValue(buy.Customer_fax, cmn.cmnModule.TypeS.type_s).ToString
-            b1.Customer_keitai = cmn.cmnModule.BlankCheckValue(buy.Customer_keitai, cmn.cmnModule.TypeS.type_s).ToString
-            b1.Customer_tel = cmn.cmnModule.BlankCheckValue(buy.Customer_tel, cmn.cmnModule.TypeS.type_s).ToString
-            b1.Customer_kana = cmn.cmnModule.BlankCheckValue(buy.Customer_kana, cmn.cmnModule.TypeS.type_s).ToString
-            b1.Customer_email = cmn.cmnModule.BlankCheckValue(buy.Customer_email, cmn.cmnModule.TypeS.type_s).ToString
-            b1.Customer_tel2 = cmn.cmnModule.BlankCheckValue(buy.Customer_tel2, cmn.cmnModule.TypeS.type_s).ToString
+            b1.Customer_name = cmn.cmnModule.BlankCheckValue(buy.Customer_name, cmn.cmnModule.TypeS.Str).ToString
+            b1.keisyo = cmn.cmnModule.BlankCheckValue(buy.keisyo, cmn.cmnModule.TypeS.Str).ToString
+            b1.Customer_name2 = cmn.cmnModule.BlankCheckValue(buy.Customer_name2, cmn.cmnModule.TypeS.Str).ToString
+            b1.Customer_zip = cmn.cmnModule.BlankCheckValue(buy.Customer_zip, cmn.cmnModule.TypeS.Str).ToString
+            b1.Customer_add1 = cmn.cmnModule.BlankCheckValue(buy.Customer_add1, cmn.cmnModule.TypeS.Str).ToString
+            b1.Customer_add2 = cmn.cmnModule.BlankCheckValue(buy.Customer_add2, cmn.cmnModule.TypeS.Str).ToString
+            b1.Customer_add3 = cmn.cmnModule.BlankCheckValue(buy.Customer_add3, cmn.cmnModule.TypeS.Str).ToString
+            b1.Customer_fax = cmn.cmnModule.BlankCheckValue(buy.Customer_fax, cmn.cmnModule.TypeS.Str).ToString
+            b1.Customer_keitai = cmn.cmnModule.BlankCheckValue(buy.Customer_keitai, cmn.cmnModule.TypeS.Str).ToString
+            b1.Customer_tel = cmn.cmnModule.BlankCheckValue(buy.Customer_tel, cmn.cmnModule.TypeS.Str).ToString
+            b1.Customer_kana = cmn.cmnModule.BlankCheckValue(buy.Customer_kana, cmn.cmnModule.TypeS.Str).ToString
+            b1.Customer_email = cmn.cmnModule.BlankCheckValue(buy.Customer_email, cmn.cmnModule.TypeS.Str).ToString
+            b1.Customer_tel2 = cmn.cmnModule.BlankCheckValue(buy.Customer_tel2, cmn.cmnModule.TypeS.Str).ToString
             Uc_todoke1.ue_Copy(b1, con, tx)
         End If
 
@@ -301,7 +301,7 @@ Public Class uc_detail_row
 
                 If ds.Tables(0).Rows.Count > 0 Then
                     For Each dr As DataRow In ds.Tables(0).Rows
-                        add = cmn.cmnModule.BlankCheckValue(dr("ken"), cmn.cmnModule.TypeS.type_s)
+                        add = cmn.cmnModule.BlankCheckValue(dr("ken"), cmn.cmnModule.TypeS.Str)
                     Next
                 Else
                     MessageBox.Show(SortNo.ToString & "行目の郵便番号が見つかりませんでした。")
@@ -335,7 +335,7 @@ Public Class uc_detail_row
                 c.Dispose()
                 'サイズ設定
                 If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\belvoto.dll") Then
-                    If cmn.cmnModule.BlankCheckValue(b.yprisize, cmn.cmnModule.TypeS.type_s).ToString = "" Then
+                    If cmn.cmnModule.BlankCheckValue(b.yprisize, cmn.cmnModule.TypeS.Str).ToString = "" Then
                         MessageBox.Show(SortNo.ToString & "行目のｻｲｽﾞが指定されていません。")
                         Return False
                     End If
@@ -353,7 +353,7 @@ Public Class uc_detail_row
                 c.Dispose()
                 'サイズ設定
                 If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\belvoto.dll") Then
-                    If cmn.cmnModule.BlankCheckValue(b.yprisize, cmn.cmnModule.TypeS.type_s).ToString = "" Then
+                    If cmn.cmnModule.BlankCheckValue(b.yprisize, cmn.cmnModule.TypeS.Str).ToString = "" Then
                         MessageBox.Show(SortNo.ToString & "行目のｻｲｽﾞが指定されていません。")
 
                         Return False
@@ -821,7 +821,7 @@ Public Class uc_detail_row
 
             Dim num As New cls.Cls_dentype
             num.SearchKeyDenpyoName(b.dentype, ClsGloval.gs_company)
-            b.KogutiDentype = cmn.cmnModule.BlankCheckValue(num.Koguti, cmn.cmnModule.TypeS.type_s).ToString
+            b.KogutiDentype = cmn.cmnModule.BlankCheckValue(num.Koguti, cmn.cmnModule.TypeS.Str).ToString
             b.denname = num.DenName
             num.Dispose()
         End If
@@ -1171,19 +1171,19 @@ Public Class uc_detail_row
         b = Uc_todoke1.CustData
         Dim st As cls.StrCustomer = New cls.StrCustomer
         st.Customer_id = b.Customer_id
-        st.Customer_name = cmn.cmnModule.BlankCheckValue(b.Customer_name, cmn.cmnModule.TypeS.type_s).ToString
-        st.keisyo = cmn.cmnModule.BlankCheckValue(b.keisyo, cmn.cmnModule.TypeS.type_s).ToString
-        st.Customer_name2 = cmn.cmnModule.BlankCheckValue(b.Customer_name2, cmn.cmnModule.TypeS.type_s).ToString
-        st.Customer_zip = cmn.cmnModule.BlankCheckValue(b.Customer_zip, cmn.cmnModule.TypeS.type_s).ToString
-        st.Customer_add1 = cmn.cmnModule.BlankCheckValue(b.Customer_add1, cmn.cmnModule.TypeS.type_s).ToString
-        st.Customer_add2 = cmn.cmnModule.BlankCheckValue(b.Customer_add2, cmn.cmnModule.TypeS.type_s).ToString
-        st.Customer_add3 = cmn.cmnModule.BlankCheckValue(b.Customer_add3, cmn.cmnModule.TypeS.type_s).ToString
-        st.Customer_fax = cmn.cmnModule.BlankCheckValue(b.Customer_fax, cmn.cmnModule.TypeS.type_s).ToString
-        st.Customer_keitai = cmn.cmnModule.BlankCheckValue(b.Customer_keitai, cmn.cmnModule.TypeS.type_s).ToString
-        st.Customer_tel = cmn.cmnModule.BlankCheckValue(b.Customer_tel, cmn.cmnModule.TypeS.type_s).ToString
-        st.Customer_email = cmn.cmnModule.BlankCheckValue(b.Customer_email, cmn.cmnModule.TypeS.type_s).ToString
-        st.Customer_kana = cmn.cmnModule.BlankCheckValue(b.Customer_kana, cmn.cmnModule.TypeS.type_s).ToString
-        st.Customer_tel2 = cmn.cmnModule.BlankCheckValue(b.Customer_tel2, cmn.cmnModule.TypeS.type_s).ToString
+        st.Customer_name = cmn.cmnModule.BlankCheckValue(b.Customer_name, cmn.cmnModule.TypeS.Str).ToString
+        st.keisyo = cmn.cmnModule.BlankCheckValue(b.keisyo, cmn.cmnModule.TypeS.Str).ToString
+        st.Customer_name2 = cmn.cmnModule.BlankCheckValue(b.Customer_name2, cmn.cmnModule.TypeS.Str).ToString
+        st.Customer_zip = cmn.cmnModule.BlankCheckValue(b.Customer_zip, cmn.cmnModule.TypeS.Str).ToString
+        st.Customer_add1 = cmn.cmnModule.BlankCheckValue(b.Customer_add1, cmn.cmnModule.TypeS.Str).ToString
+        st.Customer_add2 = cmn.cmnModule.BlankCheckValue(b.Customer_add2, cmn.cmnModule.TypeS.Str).ToString
+        st.Customer_add3 = cmn.cmnModule.BlankCheckValue(b.Customer_add3, cmn.cmnModule.TypeS.Str).ToString
+        st.Customer_fax = cmn.cmnModule.BlankCheckValue(b.Customer_fax, cmn.cmnModule.TypeS.Str).ToString
+        st.Customer_keitai = cmn.cmnModule.BlankCheckValue(b.Customer_keitai, cmn.cmnModule.TypeS.Str).ToString
+        st.Customer_tel = cmn.cmnModule.BlankCheckValue(b.Customer_tel, cmn.cmnModule.TypeS.Str).ToString
+        st.Customer_email = cmn.cmnModule.BlankCheckValue(b.Customer_email, cmn.cmnModule.TypeS.Str).ToString
+        st.Customer_kana = cmn.cmnModule.BlankCheckValue(b.Customer_kana, cmn.cmnModule.TypeS.Str).ToString
+        st.Customer_tel2 = cmn.cmnModule.BlankCheckValue(b.Customer_tel2, cmn.cmnModule.TypeS.Str).ToString
 
         RaiseEvent ChangeCust(SortNo, st)
     End Sub
@@ -1206,41 +1206,41 @@ Public Class uc_detail_row
                 '送り先情報の調整を行わない
             Else
                 If ib_iraidou Then
-                    b.Customer_name = cmn.cmnModule.BlankCheckValue(cust.Customer_name, cmn.cmnModule.TypeS.type_s).ToString
+                    b.Customer_name = cmn.cmnModule.BlankCheckValue(cust.Customer_name, cmn.cmnModule.TypeS.Str).ToString
                     '■顧客の敬称は対応する必要あり
-                    b.keisyo = cmn.cmnModule.BlankCheckValue(cust.keisyo, cmn.cmnModule.TypeS.type_s).ToString
-                    b.Customer_name2 = cmn.cmnModule.BlankCheckValue(cust.Customer_name2, cmn.cmnModule.TypeS.type_s).ToString
-                    b.Customer_zip = cmn.cmnModule.BlankCheckValue(cust.Customer_zip, cmn.cmnModule.TypeS.type_s).ToString
-                    b.Customer_add1 = cmn.cmnModule.BlankCheckValue(cust.Customer_add1, cmn.cmnModule.TypeS.type_s).ToString
-                    b.Customer_add2 = cmn.cmnModule.BlankCheckValue(cust.Customer_add2, cmn.cmnModule.TypeS.type_s).ToString
-                    b.Customer_add3 = cmn.cmnModule.BlankCheckValue(cust.Customer_add3, cmn.cmnModule.TypeS.type_s).ToString
-                    b.Customer_fax = cmn.cmnModule.BlankCheckValue(cust.Customer_fax, cmn.cmnModule.TypeS.type_s).ToString
-                    b.Customer_keitai = cmn.cmnModule.BlankCheckValue(cust.Customer_keitai, cmn.cmnModule.TypeS.type_s).ToString
-                    b.Customer_tel = cmn.cmnModule.BlankCheckValue(cust.Customer_tel, cmn.cmnModule.TypeS.type_s).ToString
-                    b.Customer_email = cmn.cmnModule.BlankCheckValue(cust.Customer_email, cmn.cmnModule.TypeS.type_s).ToString
-                    b.Customer_kana = cmn.cmnModule.BlankCheckValue(cust.Customer_kana, cmn.cmnModule.TypeS.type_s).ToString
-                    b.Customer_tel2 = cmn.cmnModule.BlankCheckValue(cust.Customer_tel2, cmn.cmnModule.TypeS.type_s).ToString
+                    b.keisyo = cmn.cmnModule.BlankCheckValue(cust.keisyo, cmn.cmnModule.TypeS.Str).ToString
+                    b.Customer_name2 = cmn.cmnModule.BlankCheckValue(cust.Customer_name2, cmn.cmnModule.TypeS.Str).ToString
+                    b.Customer_zip = cmn.cmnModule.BlankCheckValue(cust.Customer_zip, cmn.cmnModule.TypeS.Str).ToString
+                    b.Customer_add1 = cmn.cmnModule.BlankCheckValue(cust.Customer_add1, cmn.cmnModule.TypeS.Str).ToString
+                    b.Customer_add2 = cmn.cmnModule.BlankCheckValue(cust.Customer_add2, cmn.cmnModule.TypeS.Str).ToString
+                    b.Customer_add3 = cmn.cmnModule.BlankCheckValue(cust.Customer_add3, cmn.cmnModule.TypeS.Str).ToString
+                    b.Customer_fax = cmn.cmnModule.BlankCheckValue(cust.Customer_fax, cmn.cmnModule.TypeS.Str).ToString
+                    b.Customer_keitai = cmn.cmnModule.BlankCheckValue(cust.Customer_keitai, cmn.cmnModule.TypeS.Str).ToString
+                    b.Customer_tel = cmn.cmnModule.BlankCheckValue(cust.Customer_tel, cmn.cmnModule.TypeS.Str).ToString
+                    b.Customer_email = cmn.cmnModule.BlankCheckValue(cust.Customer_email, cmn.cmnModule.TypeS.Str).ToString
+                    b.Customer_kana = cmn.cmnModule.BlankCheckValue(cust.Customer_kana, cmn.cmnModule.TypeS.Str).ToString
+                    b.Customer_tel2 = cmn.cmnModule.BlankCheckValue(cust.Customer_tel2, cmn.cmnModule.TypeS.Str).ToString
                     Uc_todoke1.ue_Copy(b, Nothing, Nothing)
 
                 End If
             End If
         Else
             '送り先と請求先が同じであればそのまま修正対象とする。
-            If b.Customer_id = cmn.cmnModule.BlankCheckValue(cust.Customer_id, cmn.cmnModule.TypeS.type_s).ToString.PadLeft(6, "0"c) Then
-                b.Customer_name = cmn.cmnModule.BlankCheckValue(cust.Customer_name, cmn.cmnModule.TypeS.type_s).ToString
+            If b.Customer_id = cmn.cmnModule.BlankCheckValue(cust.Customer_id, cmn.cmnModule.TypeS.Str).ToString.PadLeft(6, "0"c) Then
+                b.Customer_name = cmn.cmnModule.BlankCheckValue(cust.Customer_name, cmn.cmnModule.TypeS.Str).ToString
                 '■顧客の敬称は対応する必要あり
-                b.keisyo = cmn.cmnModule.BlankCheckValue(cust.keisyo, cmn.cmnModule.TypeS.type_s).ToString
-                b.Customer_name2 = cmn.cmnModule.BlankCheckValue(cust.Customer_name2, cmn.cmnModule.TypeS.type_s).ToString
-                b.Customer_zip = cmn.cmnModule.BlankCheckValue(cust.Customer_zip, cmn.cmnModule.TypeS.type_s).ToString
-                b.Customer_add1 = cmn.cmnModule.BlankCheckValue(cust.Customer_add1, cmn.cmnModule.TypeS.type_s).ToString
-                b.Customer_add2 = cmn.cmnModule.BlankCheckValue(cust.Customer_add2, cmn.cmnModule.TypeS.type_s).ToString
-                b.Customer_add3 = cmn.cmnModule.BlankCheckValue(cust.Customer_add3, cmn.cmnModule.TypeS.type_s).ToString
-                b.Customer_fax = cmn.cmnModule.BlankCheckValue(cust.Customer_fax, cmn.cmnModule.TypeS.type_s).ToString
-                b.Customer_keitai = cmn.cmnModule.BlankCheckValue(cust.Customer_keitai, cmn.cmnModule.TypeS.type_s).ToString
-                b.Customer_tel = cmn.cmnModule.BlankCheckValue(cust.Customer_tel, cmn.cmnModule.TypeS.type_s).ToString
-                b.Customer_email = cmn.cmnModule.BlankCheckValue(cust.Customer_email, cmn.cmnModule.TypeS.type_s).ToString
-                b.Customer_kana = cmn.cmnModule.BlankCheckValue(cust.Customer_kana, cmn.cmnModule.TypeS.type_s).ToString
-                b.Customer_tel2 = cmn.cmnModule.BlankCheckValue(cust.Customer_tel2, cmn.cmnModule.TypeS.type_s).ToString
+                b.keisyo = cmn.cmnModule.BlankCheckValue(cust.keisyo, cmn.cmnModule.TypeS.Str).ToString
+                b.Customer_name2 = cmn.cmnModule.BlankCheckValue(cust.Customer_name2, cmn.cmnModule.TypeS.Str).ToString
+                b.Customer_zip = cmn.cmnModule.BlankCheckValue(cust.Customer_zip, cmn.cmnModule.TypeS.Str).ToString
+                b.Customer_add1 = cmn.cmnModule.BlankCheckValue(cust.Customer_add1, cmn.cmnModule.TypeS.Str).ToString
+                b.Customer_add2 = cmn.cmnModule.BlankCheckValue(cust.Customer_add2, cmn.cmnModule.TypeS.Str).ToString
+                b.Customer_add3 = cmn.cmnModule.BlankCheckValue(cust.Customer_add3, cmn.cmnModule.TypeS.Str).ToString
+                b.Customer_fax = cmn.cmnModule.BlankCheckValue(cust.Customer_fax, cmn.cmnModule.TypeS.Str).ToString
+                b.Customer_keitai = cmn.cmnModule.BlankCheckValue(cust.Customer_keitai, cmn.cmnModule.TypeS.Str).ToString
+                b.Customer_tel = cmn.cmnModule.BlankCheckValue(cust.Customer_tel, cmn.cmnModule.TypeS.Str).ToString
+                b.Customer_email = cmn.cmnModule.BlankCheckValue(cust.Customer_email, cmn.cmnModule.TypeS.Str).ToString
+                b.Customer_kana = cmn.cmnModule.BlankCheckValue(cust.Customer_kana, cmn.cmnModule.TypeS.Str).ToString
+                b.Customer_tel2 = cmn.cmnModule.BlankCheckValue(cust.Customer_tel2, cmn.cmnModule.TypeS.Str).ToString
                 Uc_todoke1.ue_Copy(b, Nothing, Nothing)
             End If
         End If

@@ -136,7 +136,7 @@ Public Class uc_todoke
     Property SetSize As String
         Get
 
-            Return (BlankCheckValue(fps_list.Cells(6, 8).Value, TypeS.中身半角文字列)).ToString
+            Return (BlankCheckValue(fps_list.Cells(6, 8).Value, TypeS.Str)).ToString
         End Get
         Set(value As String)
             ' Cell (6,8) is a size combo only when the constructor found belvoto.dll; otherwise
@@ -160,7 +160,7 @@ Public Class uc_todoke
         If ds.Tables(0).Rows.Count > 0 Then
             With ds.Tables(0)
                 For Each r As DataRow In .Rows
-                    SizeCD = cmnModule.BlankCheckValue(r.Item("size_cd"), cmnModule.TypeS.中身半角文字列).ToString
+                    SizeCD = cmnModule.BlankCheckValue(r.Item("size_cd"), cmnModule.TypeS.Str).ToString
                 Next
 
             End With
@@ -172,7 +172,7 @@ Public Class uc_todoke
             If modMSSSql.MySqlSelect(strSQL, ds, True) = False Then Exit Sub
             With ds.Tables(0)
                 For Each r As DataRow In .Rows
-                    SizeCD = cmnModule.BlankCheckValue(r.Item("default_b2size"), cmnModule.TypeS.中身半角文字列).ToString
+                    SizeCD = cmnModule.BlankCheckValue(r.Item("default_b2size"), cmnModule.TypeS.Str).ToString
                 Next
 
             End With
@@ -426,7 +426,7 @@ Public Class uc_todoke
                                     ' The prefecture lookup works from the phone number and only
                                     ' while no postal code is entered. A single match is filled at
                                     ' once; several matches open the menu under the cell.
-                                    If BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.中身半角文字列).ToString <> "" And BlankCheckValue(fps_list.Cells(3, 3).Value, TypeS.中身半角文字列).ToString = "" Then
+                                    If BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.Str).ToString <> "" And BlankCheckValue(fps_list.Cells(3, 3).Value, TypeS.Str).ToString = "" Then
                                         cm_ken.Items.Clear()
                                         Dim kan As Short = 1
                                         Get_kenzip(kan)
@@ -443,7 +443,7 @@ Public Class uc_todoke
                                                     ' first word.
                                                     is_ken = cm_ken.Items(0).Text.Split(" ")(0)
                                                     fps_list.Cells(3, 6).Value = cm_ken.Items(0).Text.Split(" ")(2)
-                                                    mae_ken = BlankCheckValue(fps_list.Cells(3, 6).Value, TypeS.中身半角文字列).ToString
+                                                    mae_ken = BlankCheckValue(fps_list.Cells(3, 6).Value, TypeS.Str).ToString
 
                                                     RaiseEvent ChangeKen(fps_list.Cells(3, 6).Value.ToString)
                                                     RaiseEvent ib_Change()
@@ -464,12 +464,12 @@ Public Class uc_todoke
                             Select Case .ActiveColumnIndex
 
                                 Case 3
-                                    If BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.中身半角文字列).ToString <> "" And BlankCheckValue(fps_list.Cells(3, 3).Value, TypeS.中身半角文字列).ToString = "" And BlankCheckValue(fps_list.Cells(3, 6).Value, TypeS.中身半角文字列).ToString <> "" Then
+                                    If BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.Str).ToString <> "" And BlankCheckValue(fps_list.Cells(3, 3).Value, TypeS.Str).ToString = "" And BlankCheckValue(fps_list.Cells(3, 6).Value, TypeS.Str).ToString <> "" Then
                                         cm_city.Items.Clear()
                                         ' The city menu is built only while the prefecture cell
                                         ' still holds the prefecture picked from the menu; a typed
                                         ' prefecture leaves the menu closed.
-                                        If is_ken <> "" And mae_ken = BlankCheckValue(fps_list.Cells(3, 6).Value, TypeS.中身半角文字列).ToString Then
+                                        If is_ken <> "" And mae_ken = BlankCheckValue(fps_list.Cells(3, 6).Value, TypeS.Str).ToString Then
                                             Dim kan As Short = 1
                                             ' is_ken holds the two-digit menu index, not a
                                             ' prefecture code. The code is the first two
@@ -494,7 +494,7 @@ Public Class uc_todoke
                                     ' F4 opens the postal-code lookup with the prefecture and with
                                     ' the city and town text joined.
                                     If is_town = "" Then
-                                        If BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.中身半角文字列).ToString <> "" And BlankCheckValue(fps_list.Cells(3, 3).Value, TypeS.中身半角文字列).ToString = "" And BlankCheckValue(fps_list.Cells(3, 6).Value, TypeS.中身半角文字列).ToString <> "" And BlankCheckValue(fps_list.Cells(4, 3).Value, TypeS.中身半角文字列).ToString <> "" Then
+                                        If BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.Str).ToString <> "" And BlankCheckValue(fps_list.Cells(3, 3).Value, TypeS.Str).ToString = "" And BlankCheckValue(fps_list.Cells(3, 6).Value, TypeS.Str).ToString <> "" And BlankCheckValue(fps_list.Cells(4, 3).Value, TypeS.Str).ToString <> "" Then
 
                                             cm_town.Items.Clear()
 
@@ -520,7 +520,7 @@ Public Class uc_todoke
                                             End If
                                         End If
                                     Else
-                                        If BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.中身半角文字列).ToString <> "" And BlankCheckValue(fps_list.Cells(3, 3).Value, TypeS.中身半角文字列).ToString = "" And BlankCheckValue(fps_list.Cells(3, 6).Value, TypeS.中身半角文字列).ToString <> "" And BlankCheckValue(fps_list.Cells(4, 3).Value, TypeS.中身半角文字列).ToString <> "" Then
+                                        If BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.Str).ToString <> "" And BlankCheckValue(fps_list.Cells(3, 3).Value, TypeS.Str).ToString = "" And BlankCheckValue(fps_list.Cells(3, 6).Value, TypeS.Str).ToString <> "" And BlankCheckValue(fps_list.Cells(4, 3).Value, TypeS.Str).ToString <> "" Then
                                             Dim frm As New frm_lookupzip
                                             frm.SetValue(ClsGloval)
                                             frm.is_zip = fps_list.Cells(3, 3).Value
@@ -528,7 +528,7 @@ Public Class uc_todoke
                                             If fps_list.Cells(4, 3).Value Is Nothing OrElse fps_list.Cells(4, 3).Value.ToString = "" Then
                                                 frm.is_add1 = ""
                                             Else
-                                                frm.is_add1 = BlankCheckValue(fps_list.Cells(4, 3).Value, TypeS.中身半角文字列).ToString + BlankCheckValue(fps_list.Cells(5, 3).Value, TypeS.中身半角文字列).ToString
+                                                frm.is_add1 = BlankCheckValue(fps_list.Cells(4, 3).Value, TypeS.Str).ToString + BlankCheckValue(fps_list.Cells(5, 3).Value, TypeS.Str).ToString
                                             End If
                                             AddHandler frm.SelectZip, AddressOf SelectZip
                                             frm.Show()
@@ -730,21 +730,21 @@ Public Class uc_todoke
         ' Only the first customer in the list is used; an empty list changes nothing.
         If c.Count <= 0 Then Exit Sub
 
-        cust_.Customer_id = cmnModule.BlankCheckValue(c(0).Customer_id, cmnModule.TypeS.中身半角文字列).ToString.PadLeft(6, "0"c)
-        cust_.Customer_name = cmnModule.BlankCheckValue(c(0).Customer_name, cmnModule.TypeS.中身半角文字列).ToString
-        cust_.keisyo = cmnModule.BlankCheckValue(c(0).keisyo, cmnModule.TypeS.中身半角文字列).ToString
-        cust_.Customer_name2 = cmnModule.BlankCheckValue(c(0).Customer_name2, cmnModule.TypeS.中身半角文字列).ToString
-        cust_.Customer_zip = cmnModule.BlankCheckValue(c(0).Customer_zip, cmnModule.TypeS.中身半角文字列).ToString
-        cust_.Customer_add1 = cmnModule.BlankCheckValue(c(0).Customer_add1, cmnModule.TypeS.中身半角文字列).ToString
-        cust_.Customer_add2 = cmnModule.BlankCheckValue(c(0).Customer_add2, cmnModule.TypeS.中身半角文字列).ToString
-        cust_.Customer_add3 = cmnModule.BlankCheckValue(c(0).Customer_add3, cmnModule.TypeS.中身半角文字列).ToString
-        cust_.Customer_fax = cmnModule.BlankCheckValue(c(0).Customer_fax, cmnModule.TypeS.中身半角文字列).ToString
-        cust_.Customer_keitai = cmnModule.BlankCheckValue(c(0).Customer_keitai, cmnModule.TypeS.中身半角文字列).ToString
-        cust_.Customer_tel = cmnModule.BlankCheckValue(c(0).Customer_tel, cmnModule.TypeS.中身半角文字列).ToString
+        cust_.Customer_id = cmnModule.BlankCheckValue(c(0).Customer_id, cmnModule.TypeS.Str).ToString.PadLeft(6, "0"c)
+        cust_.Customer_name = cmnModule.BlankCheckValue(c(0).Customer_name, cmnModule.TypeS.Str).ToString
+        cust_.keisyo = cmnModule.BlankCheckValue(c(0).keisyo, cmnModule.TypeS.Str).ToString
+        cust_.Customer_name2 = cmnModule.BlankCheckValue(c(0).Customer_name2, cmnModule.TypeS.Str).ToString
+        cust_.Customer_zip = cmnModule.BlankCheckValue(c(0).Customer_zip, cmnModule.TypeS.Str).ToString
+        cust_.Customer_add1 = cmnModule.BlankCheckValue(c(0).Customer_add1, cmnModule.TypeS.Str).ToString
+        cust_.Customer_add2 = cmnModule.BlankCheckValue(c(0).Customer_add2, cmnModule.TypeS.Str).ToString
+        cust_.Customer_add3 = cmnModule.BlankCheckValue(c(0).Customer_add3, cmnModule.TypeS.Str).ToString
+        cust_.Customer_fax = cmnModule.BlankCheckValue(c(0).Customer_fax, cmnModule.TypeS.Str).ToString
+        cust_.Customer_keitai = cmnModule.BlankCheckValue(c(0).Customer_keitai, cmnModule.TypeS.Str).ToString
+        cust_.Customer_tel = cmnModule.BlankCheckValue(c(0).Customer_tel, cmnModule.TypeS.Str).ToString
 
-        cust_.Customer_email = cmnModule.BlankCheckValue(c(0).Customer_email, cmnModule.TypeS.中身半角文字列).ToString
-        cust_.Customer_tel2 = cmnModule.BlankCheckValue(c(0).Customer_tel2, cmnModule.TypeS.中身半角文字列).ToString
-        cust_.Customer_kana = cmnModule.BlankCheckValue(c(0).Customer_kana, cmnModule.TypeS.中身半角文字列).ToString
+        cust_.Customer_email = cmnModule.BlankCheckValue(c(0).Customer_email, cmnModule.TypeS.Str).ToString
+        cust_.Customer_tel2 = cmnModule.BlankCheckValue(c(0).Customer_tel2, cmnModule.TypeS.Str).ToString
+        cust_.Customer_kana = cmnModule.BlankCheckValue(c(0).Customer_kana, cmnModule.TypeS.Str).ToString
 
         ue_Copy(cust_)
         RaiseEvent ib_Change()
@@ -914,7 +914,7 @@ Public Class uc_todoke
 
                     ' A blank or "0" flag means the customer is not marked. Any other value
                     ' reaches the dialog as ib_taisyogai.
-                    If cmnModule.BlankCheckValue(r.Item("non_search_flg"), cmnModule.TypeS.中身半角文字列).ToString = "" Or cmnModule.BlankCheckValue(r.Item("non_search_flg"), cmnModule.TypeS.中身半角文字列).ToString = "0" Then
+                    If cmnModule.BlankCheckValue(r.Item("non_search_flg"), cmnModule.TypeS.Str).ToString = "" Or cmnModule.BlankCheckValue(r.Item("non_search_flg"), cmnModule.TypeS.Str).ToString = "0" Then
                         kaiyakuF = False
                     Else
                         kaiyakuF = True
@@ -1072,7 +1072,7 @@ Public Class uc_todoke
             Try
                 ' The phone is replaced by the dictionary form only when the typed value has no
                 ' hyphen, so a number typed with hyphens is kept as typed.
-                If BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.中身半角文字列).ToString.IndexOf("-") < 0 Then
+                If BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.Str).ToString.IndexOf("-") < 0 Then
 
                     fps_list.Cells(0, 6).Value = TelData(0, 0)
                 End If
@@ -1099,7 +1099,7 @@ Public Class uc_todoke
             fps_list.Cells(4, 3).Value = TelData(4, 0)
             fps_list.Cells(5, 3).Value = TelData(5, 0)
             Try
-                If BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.中身半角文字列).ToString.IndexOf("-") < 0 Then
+                If BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.Str).ToString.IndexOf("-") < 0 Then
 
                     fps_list.Cells(0, 6).Value = TelData(0, 0)
                 End If
@@ -1142,10 +1142,10 @@ Public Class uc_todoke
 
             With ds.Tables(0)
                 For Each row As DataRow In .Rows
-                    fps_list.Cells(3, 6).Value = cmnModule.BlankCheckValue(row.Item("ken"), cmnModule.TypeS.中身半角文字列)
-                    fps_list.Cells(4, 3).Value = cmnModule.BlankCheckValue(row.Item("city"), cmnModule.TypeS.中身半角文字列)
+                    fps_list.Cells(3, 6).Value = cmnModule.BlankCheckValue(row.Item("ken"), cmnModule.TypeS.Str)
+                    fps_list.Cells(4, 3).Value = cmnModule.BlankCheckValue(row.Item("city"), cmnModule.TypeS.Str)
 
-                    fps_list.Cells(5, 3).Value = cmnModule.BlankCheckValue(row.Item("town"), cmnModule.TypeS.中身半角文字列)
+                    fps_list.Cells(5, 3).Value = cmnModule.BlankCheckValue(row.Item("town"), cmnModule.TypeS.Str)
 
                 Next
             End With
@@ -1380,7 +1380,7 @@ Public Class uc_todoke
         fps_list.Cells(6, 6).Value = cust_.Customer_keitai
         fps_list.Cells(0, 6).Value = cust_.Customer_tel
         If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\belvoto.dll") Then
-            fps_list.Cells(6, 8).Value = cmnModule.BlankCheckValue(cust_.yprisize, cmnModule.TypeS.中身半角文字列).ToString
+            fps_list.Cells(6, 8).Value = cmnModule.BlankCheckValue(cust_.yprisize, cmnModule.TypeS.Str).ToString
         End If
 
 
@@ -1396,24 +1396,24 @@ Public Class uc_todoke
         cust_.koshin_dt = Date.Now.ToString("yyyy/MM/dd HH:mm:ss")
         ' Text shorter than six characters is padded on the left with zeros; an empty string
         ' becomes "000000".
-        cust_.Customer_id = cmnModule.BlankCheckValue(fps_list.Cells(0, 3).Value, cmnModule.TypeS.中身半角文字列).ToString.PadLeft(6, "0"c)
-        cust_.Customer_name = cmnModule.BlankCheckValue(fps_list.Cells(1, 3).Value, cmnModule.TypeS.中身半角文字列).ToString
-        cust_.keisyo = cmnModule.BlankCheckValue(fps_list.Cells(1, 8).Value, cmnModule.TypeS.中身半角文字列).ToString
-        cust_.Customer_name2 = cmnModule.BlankCheckValue(fps_list.Cells(2, 3).Value, cmnModule.TypeS.中身半角文字列).ToString
+        cust_.Customer_id = cmnModule.BlankCheckValue(fps_list.Cells(0, 3).Value, cmnModule.TypeS.Str).ToString.PadLeft(6, "0"c)
+        cust_.Customer_name = cmnModule.BlankCheckValue(fps_list.Cells(1, 3).Value, cmnModule.TypeS.Str).ToString
+        cust_.keisyo = cmnModule.BlankCheckValue(fps_list.Cells(1, 8).Value, cmnModule.TypeS.Str).ToString
+        cust_.Customer_name2 = cmnModule.BlankCheckValue(fps_list.Cells(2, 3).Value, cmnModule.TypeS.Str).ToString
         Try
-            cust_.Customer_zip = cmnModule.BlankCheckValue(fps_list.Cells(3, 3).Value, cmnModule.TypeS.中身半角文字列).ToString.Replace("-", "")
+            cust_.Customer_zip = cmnModule.BlankCheckValue(fps_list.Cells(3, 3).Value, cmnModule.TypeS.Str).ToString.Replace("-", "")
         Catch ex As Exception
             cust_.Customer_zip = ""
         End Try
-        cust_.Customer_add1 = cmnModule.BlankCheckValue(fps_list.Cells(3, 6).Value, cmnModule.TypeS.中身半角文字列).ToString
-        cust_.Customer_add2 = cmnModule.BlankCheckValue(fps_list.Cells(4, 3).Value, cmnModule.TypeS.中身半角文字列).ToString
-        cust_.Customer_add3 = cmnModule.BlankCheckValue(fps_list.Cells(5, 3).Value, cmnModule.TypeS.中身半角文字列).ToString
-        cust_.Customer_fax = cmnModule.BlankCheckValue(fps_list.Cells(6, 3).Value, cmnModule.TypeS.中身半角文字列).ToString
-        cust_.Customer_keitai = cmnModule.BlankCheckValue(fps_list.Cells(6, 6).Value, cmnModule.TypeS.中身半角文字列).ToString
-        cust_.Customer_tel = cmnModule.BlankCheckValue(fps_list.Cells(0, 6).Value, cmnModule.TypeS.中身半角文字列).ToString
+        cust_.Customer_add1 = cmnModule.BlankCheckValue(fps_list.Cells(3, 6).Value, cmnModule.TypeS.Str).ToString
+        cust_.Customer_add2 = cmnModule.BlankCheckValue(fps_list.Cells(4, 3).Value, cmnModule.TypeS.Str).ToString
+        cust_.Customer_add3 = cmnModule.BlankCheckValue(fps_list.Cells(5, 3).Value, cmnModule.TypeS.Str).ToString
+        cust_.Customer_fax = cmnModule.BlankCheckValue(fps_list.Cells(6, 3).Value, cmnModule.TypeS.Str).ToString
+        cust_.Customer_keitai = cmnModule.BlankCheckValue(fps_list.Cells(6, 6).Value, cmnModule.TypeS.Str).ToString
+        cust_.Customer_tel = cmnModule.BlankCheckValue(fps_list.Cells(0, 6).Value, cmnModule.TypeS.Str).ToString
 
         If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\belvoto.dll") Then
-            cust_.yprisize = cmnModule.BlankCheckValue(fps_list.Cells(6, 8).Value, cmnModule.TypeS.中身半角文字列).ToString
+            cust_.yprisize = cmnModule.BlankCheckValue(fps_list.Cells(6, 8).Value, cmnModule.TypeS.Str).ToString
         End If
     End Sub
     ''' <summary>
@@ -1604,20 +1604,20 @@ Public Class uc_todoke
 
             Dim com As New cls.Cls_customer
             ue_getData()
-            com.Cname = cmnModule.BlankCheckValue(cust_.Customer_name, cmnModule.TypeS.中身半角文字列).ToString
-            com.Cname2 = cmnModule.BlankCheckValue(cust_.Customer_name2, cmnModule.TypeS.中身半角文字列).ToString
-            com.Cadd1 = cmnModule.BlankCheckValue(cust_.Customer_add1, cmnModule.TypeS.中身半角文字列).ToString
-            com.Cadd2 = cmnModule.BlankCheckValue(cust_.Customer_add2, cmnModule.TypeS.中身半角文字列).ToString
-            com.Cadd3 = cmnModule.BlankCheckValue(cust_.Customer_add3, cmnModule.TypeS.中身半角文字列).ToString
-            com.Ctel = cmnModule.BlankCheckValue(cust_.Customer_tel, cmnModule.TypeS.中身半角文字列).ToString
+            com.Cname = cmnModule.BlankCheckValue(cust_.Customer_name, cmnModule.TypeS.Str).ToString
+            com.Cname2 = cmnModule.BlankCheckValue(cust_.Customer_name2, cmnModule.TypeS.Str).ToString
+            com.Cadd1 = cmnModule.BlankCheckValue(cust_.Customer_add1, cmnModule.TypeS.Str).ToString
+            com.Cadd2 = cmnModule.BlankCheckValue(cust_.Customer_add2, cmnModule.TypeS.Str).ToString
+            com.Cadd3 = cmnModule.BlankCheckValue(cust_.Customer_add3, cmnModule.TypeS.Str).ToString
+            com.Ctel = cmnModule.BlankCheckValue(cust_.Customer_tel, cmnModule.TypeS.Str).ToString
             Try
-                com.Czip = cmnModule.BlankCheckValue(cust_.Customer_zip, cmnModule.TypeS.中身半角文字列).ToString.Replace("-", "")
+                com.Czip = cmnModule.BlankCheckValue(cust_.Customer_zip, cmnModule.TypeS.Str).ToString.Replace("-", "")
             Catch ex As Exception
                 com.Czip = ""
             End Try
-            com.Cfax = cmnModule.BlankCheckValue(cust_.Customer_fax, cmnModule.TypeS.中身半角文字列).ToString
-            com.Ckeitai = cmnModule.BlankCheckValue(cust_.Customer_keitai, cmnModule.TypeS.中身半角文字列).ToString
-            com.Ckeisyo = cmnModule.BlankCheckValue(cust_.keisyo, cmnModule.TypeS.中身半角文字列).ToString
+            com.Cfax = cmnModule.BlankCheckValue(cust_.Customer_fax, cmnModule.TypeS.Str).ToString
+            com.Ckeitai = cmnModule.BlankCheckValue(cust_.Customer_keitai, cmnModule.TypeS.Str).ToString
+            com.Ckeisyo = cmnModule.BlankCheckValue(cust_.keisyo, cmnModule.TypeS.Str).ToString
             com.Ckana = ""
             com.Cmemo = ""
             com.Ctel2 = ""
@@ -1764,7 +1764,7 @@ Public Class uc_todoke
                         fps_list.Cells(4, 3).Value = TelData(4, mysel)
                         fps_list.Cells(5, 3).Value = TelData(5, mysel)
                         Try
-                            If BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.中身半角文字列).ToString.IndexOf("-") < 0 Then
+                            If BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.Str).ToString.IndexOf("-") < 0 Then
 
                                 fps_list.Cells(0, 6).Value = TelData(0, mysel)
                             End If
@@ -1885,14 +1885,14 @@ Public Class uc_todoke
         Dim s_KenKana As String = ""    '県名カナ
         m_TelNo = ""
 
-        For j = 1 To Len((BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.中身半角文字列).ToString())) Step 1
-            If IsNumeric(Mid(BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.中身半角文字列).ToString(), j, 1)) Then
-                m_TelNo += Mid(BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.中身半角文字列).ToString(), j, 1)
+        For j = 1 To Len((BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.Str).ToString())) Step 1
+            If IsNumeric(Mid(BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.Str).ToString(), j, 1)) Then
+                m_TelNo += Mid(BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.Str).ToString(), j, 1)
             End If
         Next
         ' m_TelNo ends as the trimmed phone cell text. Get_City and Get_Town reuse it, so this
         ' method must have run before them.
-        m_TelNo = Trim(BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.中身半角文字列).ToString())
+        m_TelNo = Trim(BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.Str).ToString())
         Dim k As Integer = m_ZipObj.FindKen(m_TelNo, True, p_Option) '県サーチ
         If k > 0 Then
             ReDim m_KenList(2, k - 1)
@@ -1985,7 +1985,7 @@ Public Class uc_todoke
                 ' Only towns whose name contains the current town cell text get a menu item. Each
                 ' item keeps its index in the full list, so that index still addresses m_TownList.
                 ' An empty town cell matches every name.
-                If (s_TownName Like "*" & BlankCheckValue(fps_list.Cells(5, 3).Value, TypeS.中身半角文字列).ToString & "*") Then
+                If (s_TownName Like "*" & BlankCheckValue(fps_list.Cells(5, 3).Value, TypeS.Str).ToString & "*") Then
                     Dim item1 As New ToolStripMenuItem
                     item1.Text = i.ToString.PadLeft(2, "0") & " : " & s_TownName
                     AddHandler item1.Click, AddressOf ToolStriptown_Click
@@ -2014,7 +2014,7 @@ Public Class uc_todoke
         ' Picking a prefecture discards any earlier city and town choice.
         is_ken = CType(sender, ToolStripMenuItem).Text.Split(" ")(0)
         fps_list.Cells(3, 6).Value = CType(sender, ToolStripMenuItem).Text.Split(" ")(2)
-        mae_ken = BlankCheckValue(fps_list.Cells(3, 6).Value, TypeS.中身半角文字列).ToString
+        mae_ken = BlankCheckValue(fps_list.Cells(3, 6).Value, TypeS.Str).ToString
 
         is_city = ""
         is_town = ""

@@ -311,7 +311,7 @@ Partial Public Class Frm_cust_bunrui
             Dim seachcd As String
             seachcd = ""
             If Not IsNothing(fps_list.Cells(i, 0).Value) Then
-                name = cmnModule.BlankCheckValue(fps_list.Cells(i, 0).Value, cmnModule.TypeS.Strs).ToString
+                name = cmnModule.BlankCheckValue(fps_list.Cells(i, 0).Value, cmnModule.TypeS.Str).ToString
             Else
                 name = Nothing
             End If
@@ -320,7 +320,7 @@ Partial Public Class Frm_cust_bunrui
             Else
                 kubun = Nothing
             End If
-            seachcd = cmnModule.BlankCheckValue(fps_list.Cells(i, 3).Value, cmnModule.TypeS.Strs).ToString
+            seachcd = cmnModule.BlankCheckValue(fps_list.Cells(i, 3).Value, cmnModule.TypeS.Str).ToString
             ' A row with no stored code, no name and no search code is the spare entry row or an
             ' unused one. It is removed, and i is stepped back so the row that moved up into this
             ' index is not skipped.
@@ -378,12 +378,12 @@ Partial Public Class Frm_cust_bunrui
             '再表示
             For Each r As DataRow In ds.Tables(0).Rows
                 fps_list.AddRows(j, 1)
-                fps_list.Cells(j, 0).Value = cmnModule.BlankCheckValue(r.Item("cust_bunrui"), cmnModule.TypeS.Strs)
+                fps_list.Cells(j, 0).Value = cmnModule.BlankCheckValue(r.Item("cust_bunrui"), cmnModule.TypeS.Str)
                 ' Column 1 keeps the loaded name as the key for later UPDATE and DELETE. Column 2
                 ' starts at 0, meaning unchanged.
-                fps_list.Cells(j, 1).Value = cmnModule.BlankCheckValue(r.Item("cust_bunrui"), cmnModule.TypeS.Strs)
+                fps_list.Cells(j, 1).Value = cmnModule.BlankCheckValue(r.Item("cust_bunrui"), cmnModule.TypeS.Str)
                 fps_list.Cells(j, 2).Value = 0
-                fps_list.Cells(j, 3).Value = cmnModule.BlankCheckValue(r.Item("searchcd"), cmnModule.TypeS.Strs)
+                fps_list.Cells(j, 3).Value = cmnModule.BlankCheckValue(r.Item("searchcd"), cmnModule.TypeS.Str)
                 j = j + 1
             Next
             fp_list.ResumeLayout(True)
@@ -414,13 +414,13 @@ Partial Public Class Frm_cust_bunrui
             Dim name As String
             Dim seachcd As String
             seachcd = ""
-            name = cmnModule.BlankCheckValue(fps_list.Cells(i, 0).Value, cmnModule.TypeS.Strs).ToString
+            name = cmnModule.BlankCheckValue(fps_list.Cells(i, 0).Value, cmnModule.TypeS.Str).ToString
             If Not IsNothing(fps_list.Cells(i, 1).Value) Then
                 kubun = fps_list.Cells(i, 1).Value.ToString
             Else
                 kubun = Nothing
             End If
-            seachcd = cmnModule.BlankCheckValue(fps_list.Cells(i, 3).Value, cmnModule.TypeS.Strs).ToString
+            seachcd = cmnModule.BlankCheckValue(fps_list.Cells(i, 3).Value, cmnModule.TypeS.Str).ToString
             w(0) = "" : w(1) = "" : w(2) = "" : w(3) = "" : w(4) = ""
             v(0) = "" : v(1) = "" : v(2) = "" : v(3) = "" : v(4) = ""
             'Insert
@@ -733,7 +733,7 @@ Partial Public Class Frm_cust_bunrui
             Dim seachcd As String
             seachcd = ""
             If Not IsNothing(fps_list2.Cells(i, 0).Value) Then
-                name = cmnModule.BlankCheckValue(fps_list2.Cells(i, 0).Value, cmnModule.TypeS.Strs).ToString
+                name = cmnModule.BlankCheckValue(fps_list2.Cells(i, 0).Value, cmnModule.TypeS.Str).ToString
             Else
                 name = Nothing
             End If
@@ -742,7 +742,7 @@ Partial Public Class Frm_cust_bunrui
             Else
                 kubun = Nothing
             End If
-            seachcd = cmnModule.BlankCheckValue(fps_list2.Cells(i, 3).Value, cmnModule.TypeS.Strs).ToString
+            seachcd = cmnModule.BlankCheckValue(fps_list2.Cells(i, 3).Value, cmnModule.TypeS.Str).ToString
             ' As in ue_preupdate, fully blank rows are removed and i is stepped back.
             If kubun = Nothing AndAlso (name = Nothing Or name = "") AndAlso seachcd = "" Then
                 fps_list2.RemoveRows(i, 1)
@@ -791,10 +791,10 @@ Partial Public Class Frm_cust_bunrui
             '再表示
             For Each r As DataRow In ds.Tables(0).Rows
                 fps_list2.AddRows(j, 1)
-                fps_list2.Cells(j, 0).Value = cmnModule.BlankCheckValue(r.Item("cust_bunrui2"), cmnModule.TypeS.Strs)
-                fps_list2.Cells(j, 1).Value = cmnModule.BlankCheckValue(r.Item("cust_bunrui2"), cmnModule.TypeS.Strs)
+                fps_list2.Cells(j, 0).Value = cmnModule.BlankCheckValue(r.Item("cust_bunrui2"), cmnModule.TypeS.Str)
+                fps_list2.Cells(j, 1).Value = cmnModule.BlankCheckValue(r.Item("cust_bunrui2"), cmnModule.TypeS.Str)
                 fps_list2.Cells(j, 2).Value = 0
-                fps_list2.Cells(j, 3).Value = cmnModule.BlankCheckValue(r.Item("searchcd"), cmnModule.TypeS.Strs)
+                fps_list2.Cells(j, 3).Value = cmnModule.BlankCheckValue(r.Item("searchcd"), cmnModule.TypeS.Str)
                 j = j + 1
             Next
             fp_list2.ResumeLayout(True)
@@ -822,13 +822,13 @@ Partial Public Class Frm_cust_bunrui
             Dim name As String
             Dim seachcd As String
             seachcd = ""
-            name = cmnModule.BlankCheckValue(fps_list2.Cells(i, 0).Value, cmnModule.TypeS.Strs).ToString
+            name = cmnModule.BlankCheckValue(fps_list2.Cells(i, 0).Value, cmnModule.TypeS.Str).ToString
             If Not IsNothing(fps_list2.Cells(i, 1).Value) Then
                 kubun = fps_list2.Cells(i, 1).Value.ToString
             Else
                 kubun = Nothing
             End If
-            seachcd = cmnModule.BlankCheckValue(fps_list2.Cells(i, 3).Value, cmnModule.TypeS.Strs).ToString
+            seachcd = cmnModule.BlankCheckValue(fps_list2.Cells(i, 3).Value, cmnModule.TypeS.Str).ToString
             w(0) = "" : w(1) = "" : w(2) = "" : w(3) = "" : w(4) = ""
             v(0) = "" : v(1) = "" : v(2) = "" : v(3) = "" : v(4) = ""
             'Insert

@@ -190,48 +190,48 @@ Public Class Frm_kazoku_combi
                 '選択は初期は false とする
 
                 'お客様名
-                If BlankCheckValue(OraReader("Customer_name"), TypeS.[String]).ToString <> "" Then
-                    fps_list.Cells(li, 1).Value = BlankCheckValue(OraReader("Customer_name"), TypeS.[String])
+                If BlankCheckValue(OraReader("Customer_name"), TypeS.Str).ToString <> "" Then
+                    fps_list.Cells(li, 1).Value = BlankCheckValue(OraReader("Customer_name"), TypeS.Str)
                 End If
 
                 '様方/会社名
-                If BlankCheckValue(OraReader("Customer_name2"), TypeS.[String]).ToString <> "" Then
-                    fps_list.Cells(li, 2).Value = BlankCheckValue(OraReader("Customer_name2"), TypeS.[String])
+                If BlankCheckValue(OraReader("Customer_name2"), TypeS.Str).ToString <> "" Then
+                    fps_list.Cells(li, 2).Value = BlankCheckValue(OraReader("Customer_name2"), TypeS.Str)
                 End If
 
                 'ｶﾅ
-                If BlankCheckValue(OraReader("Customer_kana"), TypeS.[String]).ToString <> "" Then
-                    fps_list.Cells(li, 3).Value = BlankCheckValue(OraReader("Customer_kana"), TypeS.[String])
+                If BlankCheckValue(OraReader("Customer_kana"), TypeS.Str).ToString <> "" Then
+                    fps_list.Cells(li, 3).Value = BlankCheckValue(OraReader("Customer_kana"), TypeS.Str)
                 End If
 
                 '郵便番号
-                If BlankCheckValue(OraReader("Customer_zip"), TypeS.[String]).ToString <> "" Then
+                If BlankCheckValue(OraReader("Customer_zip"), TypeS.Str).ToString <> "" Then
                     fps_list.Cells(li, 4).Value = OraReader("Customer_zip")
                 End If
 
                 '県
-                If BlankCheckValue(OraReader("Customer_add1"), TypeS.[String]).ToString <> "" Then
-                    fps_list.Cells(li, 5).Value = BlankCheckValue(OraReader("Customer_add1"), TypeS.[String])
+                If BlankCheckValue(OraReader("Customer_add1"), TypeS.Str).ToString <> "" Then
+                    fps_list.Cells(li, 5).Value = BlankCheckValue(OraReader("Customer_add1"), TypeS.Str)
                 End If
 
                 '住所1
-                If BlankCheckValue(OraReader("Customer_add2"), TypeS.[String]).ToString <> "" Then
-                    fps_list.Cells(li, 6).Value = BlankCheckValue(OraReader("Customer_add2"), TypeS.[String])
+                If BlankCheckValue(OraReader("Customer_add2"), TypeS.Str).ToString <> "" Then
+                    fps_list.Cells(li, 6).Value = BlankCheckValue(OraReader("Customer_add2"), TypeS.Str)
                 End If
 
                 '住所2
-                If BlankCheckValue(OraReader("Customer_add3"), TypeS.[String]).ToString <> "" Then
-                    fps_list.Cells(li, 7).Value = BlankCheckValue(OraReader("Customer_add3"), TypeS.[String])
+                If BlankCheckValue(OraReader("Customer_add3"), TypeS.Str).ToString <> "" Then
+                    fps_list.Cells(li, 7).Value = BlankCheckValue(OraReader("Customer_add3"), TypeS.Str)
                 End If
 
                 '電話番号
-                If BlankCheckValue(OraReader("Customer_tel"), TypeS.[String]).ToString <> "" Then
-                    fps_list.Cells(li, 8).Value = BlankCheckValue(OraReader("Customer_tel"), TypeS.[String])
+                If BlankCheckValue(OraReader("Customer_tel"), TypeS.Str).ToString <> "" Then
+                    fps_list.Cells(li, 8).Value = BlankCheckValue(OraReader("Customer_tel"), TypeS.Str)
                 End If
 
                 'FAX番号
-                If BlankCheckValue(OraReader("Customer_fax"), TypeS.[String]).ToString <> "" Then
-                    fps_list.Cells(li, 9).Value = BlankCheckValue(OraReader("Customer_fax"), TypeS.[String])
+                If BlankCheckValue(OraReader("Customer_fax"), TypeS.Str).ToString <> "" Then
+                    fps_list.Cells(li, 9).Value = BlankCheckValue(OraReader("Customer_fax"), TypeS.Str)
                 End If
 
                 ' Only '1' shows as ticked. Any other value, including NULL, shows as unticked.
@@ -260,8 +260,8 @@ Public Class Frm_kazoku_combi
                 End If
 
                 '詳しい条件
-                If BlankCheckValue(OraReader("cust_memo"), TypeS.[String]).ToString <> "" Then
-                    fps_list.Cells(li, 14).Value = BlankCheckValue(OraReader("cust_memo"), TypeS.[String])
+                If BlankCheckValue(OraReader("cust_memo"), TypeS.Str).ToString <> "" Then
+                    fps_list.Cells(li, 14).Value = BlankCheckValue(OraReader("cust_memo"), TypeS.Str)
                 End If
 
                 'お客様番号
@@ -847,8 +847,8 @@ Public Class Frm_kazoku_combi
         If ds.Tables(0).Rows.Count > 0 Then
             'レコードの数だけ回す
             For Each OraReader As DataRow In ds.Tables(0).Rows
-                Me.ListBunCd.Add(BlankCheckValue(OraReader("cust_bunrui"), TypeS.[String]).ToString)
-                Me.cbo_con.Items.Add(BlankCheckValue(OraReader("cust_bunrui"), TypeS.[String]))
+                Me.ListBunCd.Add(BlankCheckValue(OraReader("cust_bunrui"), TypeS.Str).ToString)
+                Me.cbo_con.Items.Add(BlankCheckValue(OraReader("cust_bunrui"), TypeS.Str))
             Next
 
         End If
@@ -914,8 +914,8 @@ Public Class Frm_kazoku_combi
         If ds.Tables(0).Rows.Count > 0 Then
             'レコードの数だけ回す
             For Each OraReader As DataRow In ds.Tables(0).Rows
-                Me.ListBunCd2.Add(BlankCheckValue(OraReader("cust_bunrui2"), TypeS.[String]).ToString)
-                Me.cbo_con2.Items.Add(BlankCheckValue(OraReader("cust_bunrui2"), TypeS.[String]))
+                Me.ListBunCd2.Add(BlankCheckValue(OraReader("cust_bunrui2"), TypeS.Str).ToString)
+                Me.cbo_con2.Items.Add(BlankCheckValue(OraReader("cust_bunrui2"), TypeS.Str))
             Next
         End If
 

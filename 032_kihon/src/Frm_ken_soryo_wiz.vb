@@ -161,8 +161,8 @@ Public Class Frm_ken_soryo_wiz
             '行数分
             For Each dtr As DataRow In ds.Tables(0).Rows
                 fps_list.AddRows(i, 1)
-                fps_list.Cells(i, 0).Value = BlankCheckValue(dtr.Item("soryo_group"), TypeS.String)
-                fps_list.Cells(i, 1).Value = BlankCheckValue(dtr.Item("juryo"), TypeS.String)
+                fps_list.Cells(i, 0).Value = BlankCheckValue(dtr.Item("soryo_group"), TypeS.Str)
+                fps_list.Cells(i, 1).Value = BlankCheckValue(dtr.Item("juryo"), TypeS.Str)
                 fps_list.Cells(i, 2).Value = "kg以下"
                 i = i + 1
             Next

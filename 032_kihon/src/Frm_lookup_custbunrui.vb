@@ -77,8 +77,8 @@ Public Class Frm_lookup_custbunrui
             For Each dsrow As DataRow In dst.Tables(0).Rows
 
                 fps_list.AddRows(row, 1)
-                fps_list.Cells(row, 1).Value = BlankCheckValue(dsrow("cust_bunrui"), cmnModule.TypeS.StringType)
-                fps_list.Cells(row, 2).Value = BlankCheckValue(dsrow("searchcd"), cmnModule.TypeS.StringType)
+                fps_list.Cells(row, 1).Value = BlankCheckValue(dsrow("cust_bunrui"), cmnModule.TypeS.Str)
+                fps_list.Cells(row, 2).Value = BlankCheckValue(dsrow("searchcd"), cmnModule.TypeS.Str)
 
                 row = row + 1
 

@@ -75,8 +75,8 @@ Public Class Frm_lookup_custbunrui2
             For Each R As DataRow In SC.Tables(0).Rows
                 ' Column 0 gets no value; its button cell type shows "選択" on every row.
                 fps_list.AddRows(i, 1)     ' 行数を増やす
-                fps_list.Cells(i, 1).Value = BlankCheckValue((R.Item("cust_bunrui2")), TypeS.TypeString)
-                fps_list.Cells(i, 2).Value = BlankCheckValue((R.Item("searchcd")), TypeS.TypeString)
+                fps_list.Cells(i, 1).Value = BlankCheckValue((R.Item("cust_bunrui2")), TypeS.Str)
+                fps_list.Cells(i, 2).Value = BlankCheckValue((R.Item("searchcd")), TypeS.Str)
                 i = i + 1
             Next R
 

@@ -538,15 +538,15 @@ Public Class Frm_search_cust
                         DefSt.AddRows(ln, 1)
                         'お客様名（漢字）、お客様名（カナ）、電話番号、FAX番号
                         '郵便番号、住所１（都道府県）、住所２（市区町村）、住所３（それ以降）、備考
-                        If BlankCheckValue(dr("Customer_name"), TypeS.String) <> "" Then DefSt.SetValue(ln, 1, BlankCheckValue(dr("Customer_name"), TypeS.String))
-                        If BlankCheckValue(dr("Customer_name2"), TypeS.String) <> "" Then DefSt.SetValue(ln, 2, BlankCheckValue(dr("Customer_name2"), TypeS.String))
-                        If BlankCheckValue(dr("Customer_kana"), TypeS.String) <> "" Then DefSt.SetValue(ln, 3, BlankCheckValue(dr("Customer_kana"), TypeS.String))
-                        If BlankCheckValue(dr("Customer_zip"), TypeS.String) <> "" Then DefSt.SetValue(ln, 4, dr("Customer_zip"))
-                        If BlankCheckValue(dr("Customer_add1"), TypeS.String) <> "" Then DefSt.SetValue(ln, 5, BlankCheckValue(dr("Customer_add1"), TypeS.String))
-                        If BlankCheckValue(dr("Customer_add2"), TypeS.String) <> "" Then DefSt.SetValue(ln, 6, BlankCheckValue(dr("Customer_add2"), TypeS.String))
-                        If BlankCheckValue(dr("Customer_add3"), TypeS.String) <> "" Then DefSt.SetValue(ln, 7, BlankCheckValue(dr("Customer_add3"), TypeS.String))
-                        If BlankCheckValue(dr("Customer_tel"), TypeS.String) <> "" Then DefSt.SetValue(ln, 8, BlankCheckValue(dr("Customer_tel"), TypeS.String))
-                        If BlankCheckValue(dr("Customer_fax"), TypeS.String) <> "" Then DefSt.SetValue(ln, 9, BlankCheckValue(dr("Customer_fax"), TypeS.String))
+                        If BlankCheckValue(dr("Customer_name"), TypeS.Str) <> "" Then DefSt.SetValue(ln, 1, BlankCheckValue(dr("Customer_name"), TypeS.Str))
+                        If BlankCheckValue(dr("Customer_name2"), TypeS.Str) <> "" Then DefSt.SetValue(ln, 2, BlankCheckValue(dr("Customer_name2"), TypeS.Str))
+                        If BlankCheckValue(dr("Customer_kana"), TypeS.Str) <> "" Then DefSt.SetValue(ln, 3, BlankCheckValue(dr("Customer_kana"), TypeS.Str))
+                        If BlankCheckValue(dr("Customer_zip"), TypeS.Str) <> "" Then DefSt.SetValue(ln, 4, dr("Customer_zip"))
+                        If BlankCheckValue(dr("Customer_add1"), TypeS.Str) <> "" Then DefSt.SetValue(ln, 5, BlankCheckValue(dr("Customer_add1"), TypeS.Str))
+                        If BlankCheckValue(dr("Customer_add2"), TypeS.Str) <> "" Then DefSt.SetValue(ln, 6, BlankCheckValue(dr("Customer_add2"), TypeS.Str))
+                        If BlankCheckValue(dr("Customer_add3"), TypeS.Str) <> "" Then DefSt.SetValue(ln, 7, BlankCheckValue(dr("Customer_add3"), TypeS.Str))
+                        If BlankCheckValue(dr("Customer_tel"), TypeS.Str) <> "" Then DefSt.SetValue(ln, 8, BlankCheckValue(dr("Customer_tel"), TypeS.Str))
+                        If BlankCheckValue(dr("Customer_fax"), TypeS.Str) <> "" Then DefSt.SetValue(ln, 9, BlankCheckValue(dr("Customer_fax"), TypeS.Str))
                         If dr("send_flg").ToString = "1" Then DefSt.SetValue(ln, 10, True) Else DefSt.SetValue(ln, 10, False)
                         If dr("receive_flg").ToString = "1" Then DefSt.SetValue(ln, 11, True) Else DefSt.SetValue(ln, 11, False)
                         If dr("seikyu_flg").ToString = "1" Then DefSt.SetValue(ln, 12, True) Else DefSt.SetValue(ln, 12, False)
@@ -555,28 +555,28 @@ Public Class Frm_search_cust
                         ' so empty codes leave the cell unset.
                         If dr("cust_bunrui").ToString <> Nothing Then DefSt.SetValue(ln, 13, dr("cust_bunrui").ToString)
                         If dr("cust_bunrui2").ToString <> Nothing Then DefSt.SetValue(ln, 14, dr("cust_bunrui2").ToString)
-                        If BlankCheckValue(dr("cust_memo"), TypeS.String) <> "" Then DefSt.SetValue(ln, 15, BlankCheckValue(dr("cust_memo"), TypeS.String))
-                        If BlankCheckValue(dr("cust_memo2"), TypeS.String) <> "" Then DefSt.SetValue(ln, 16, BlankCheckValue(dr("cust_memo2"), TypeS.String))
+                        If BlankCheckValue(dr("cust_memo"), TypeS.Str) <> "" Then DefSt.SetValue(ln, 15, BlankCheckValue(dr("cust_memo"), TypeS.Str))
+                        If BlankCheckValue(dr("cust_memo2"), TypeS.Str) <> "" Then DefSt.SetValue(ln, 16, BlankCheckValue(dr("cust_memo2"), TypeS.Str))
                         ' The priority memo (column 18) is editable only when the customer has a
                         ' priority code. EditModeOff keeps this rule in step when column 17
                         ' changes.
-                        If BlankCheckValue(dr("priority_cd"), TypeS.String) <> "" Then
-                            DefSt.SetValue(ln, 17, BlankCheckValue(dr("priority_cd"), TypeS.String))
+                        If BlankCheckValue(dr("priority_cd"), TypeS.Str) <> "" Then
+                            DefSt.SetValue(ln, 17, BlankCheckValue(dr("priority_cd"), TypeS.Str))
                             fps_list.Cells(ln, 18).Locked = False
                         Else
                             fps_list.Cells(ln, 18).Locked = True
                         End If
-                        If BlankCheckValue(dr("priority_comment"), TypeS.String) <> "" Then DefSt.SetValue(ln, 18, BlankCheckValue(dr("priority_comment"), TypeS.String))
+                        If BlankCheckValue(dr("priority_comment"), TypeS.Str) <> "" Then DefSt.SetValue(ln, 18, BlankCheckValue(dr("priority_comment"), TypeS.Str))
                         ' Display number padded to six digits, e.g. 42 becomes "000042". Saves and
                         ' deletes use the raw id in column 20 instead.
                         DefSt.SetValue(ln, 19, CLng(dr("Customer_id")).ToString("000000"))
                         DefSt.SetValue(ln, 20, dr("Customer_id"))
                         ' Freshly loaded rows start unchanged.
                         DefSt.SetValue(ln, 21, 0)
-                        If BlankCheckValue(dr("keisyo"), TypeS.String) <> "" Then DefSt.SetValue(ln, 22, BlankCheckValue(dr("keisyo"), TypeS.String))
+                        If BlankCheckValue(dr("keisyo"), TypeS.Str) <> "" Then DefSt.SetValue(ln, 22, BlankCheckValue(dr("keisyo"), TypeS.Str))
 
                         '重要度の文字色が登録してある場合には、行の色も変更
-                        If BlankCheckValue(dr("colorcd"), TypeS.String) <> "" Then
+                        If BlankCheckValue(dr("colorcd"), TypeS.Str) <> "" Then
                             Dim hwk As String = ""
                             hwk = dr("colorcd").ToString
                             Try
@@ -677,26 +677,26 @@ Public Class Frm_search_cust
 
                     Dim cust_cd As Long = fps_list.Cells(i, 20).Value
                     Dim CC As New Cls_customer
-                    CC.Cname = BlankCheckValue(fps_list.Cells(i, 1).Value, TypeS.String)
-                    CC.Cname2 = BlankCheckValue(fps_list.Cells(i, 2).Value, TypeS.String)
-                    CC.Ckana = BlankCheckValue(fps_list.Cells(i, 3).Value, TypeS.String)
-                    CC.Czip = BlankCheckValue(fps_list.Cells(i, 4).Value, TypeS.String)
-                    CC.Cadd1 = BlankCheckValue(fps_list.Cells(i, 5).Value, TypeS.String)
-                    CC.Cadd2 = BlankCheckValue(fps_list.Cells(i, 6).Value, TypeS.String)
-                    CC.Cadd3 = BlankCheckValue(fps_list.Cells(i, 7).Value, TypeS.String)
-                    CC.Ctel = BlankCheckValue(fps_list.Cells(i, 8).Value, TypeS.String)
-                    CC.Cfax = BlankCheckValue(fps_list.Cells(i, 9).Value, TypeS.String)
+                    CC.Cname = BlankCheckValue(fps_list.Cells(i, 1).Value, TypeS.Str)
+                    CC.Cname2 = BlankCheckValue(fps_list.Cells(i, 2).Value, TypeS.Str)
+                    CC.Ckana = BlankCheckValue(fps_list.Cells(i, 3).Value, TypeS.Str)
+                    CC.Czip = BlankCheckValue(fps_list.Cells(i, 4).Value, TypeS.Str)
+                    CC.Cadd1 = BlankCheckValue(fps_list.Cells(i, 5).Value, TypeS.Str)
+                    CC.Cadd2 = BlankCheckValue(fps_list.Cells(i, 6).Value, TypeS.Str)
+                    CC.Cadd3 = BlankCheckValue(fps_list.Cells(i, 7).Value, TypeS.Str)
+                    CC.Ctel = BlankCheckValue(fps_list.Cells(i, 8).Value, TypeS.Str)
+                    CC.Cfax = BlankCheckValue(fps_list.Cells(i, 9).Value, TypeS.Str)
                     If fps_list.Cells(i, 10).Value Then CC.Csendflg = "1" Else CC.Csendflg = "0"
                     If fps_list.Cells(i, 11).Value Then CC.Crecflg = "1" Else CC.Crecflg = "0"
                     If fps_list.Cells(i, 12).Value Then CC.Cseikyuflg = "1" Else CC.Cseikyuflg = "0"
                     ' An empty classification or priority is passed as Nothing rather than as an
                     ' empty string.
-                    If fps_list.Cells(i, 13).Value <> Nothing Then CC.CBun = BlankCheckValue(fps_list.Cells(i, 13).Value, TypeS.String) Else CC.CBun = Nothing
-                    If fps_list.Cells(i, 14).Value <> Nothing Then CC.CBun2 = BlankCheckValue(fps_list.Cells(i, 14).Value, TypeS.String) Else CC.CBun2 = Nothing
-                    CC.Cmemo = BlankCheckValue(fps_list.Cells(i, 15).Value, TypeS.String)
-                    CC.Cmemo2 = BlankCheckValue(fps_list.Cells(i, 16).Value, TypeS.String)
-                    If fps_list.Cells(i, 17).Value <> Nothing Then CC.Cpriority = BlankCheckValue(fps_list.Cells(i, 17).Value, TypeS.String) Else CC.Cpriority = Nothing
-                    CC.Cpriority_comment = BlankCheckValue(fps_list.Cells(i, 18).Value, TypeS.String)
+                    If fps_list.Cells(i, 13).Value <> Nothing Then CC.CBun = BlankCheckValue(fps_list.Cells(i, 13).Value, TypeS.Str) Else CC.CBun = Nothing
+                    If fps_list.Cells(i, 14).Value <> Nothing Then CC.CBun2 = BlankCheckValue(fps_list.Cells(i, 14).Value, TypeS.Str) Else CC.CBun2 = Nothing
+                    CC.Cmemo = BlankCheckValue(fps_list.Cells(i, 15).Value, TypeS.Str)
+                    CC.Cmemo2 = BlankCheckValue(fps_list.Cells(i, 16).Value, TypeS.Str)
+                    If fps_list.Cells(i, 17).Value <> Nothing Then CC.Cpriority = BlankCheckValue(fps_list.Cells(i, 17).Value, TypeS.Str) Else CC.Cpriority = Nothing
+                    CC.Cpriority_comment = BlankCheckValue(fps_list.Cells(i, 18).Value, TypeS.Str)
 
                     ' On a False return the sub leaves without Commit. The Finally block still
                     ' closes the connection, and mod_flg stays set.
@@ -1454,8 +1454,8 @@ Public Class Frm_search_cust
 
         If Ds.Tables(0).Rows.Count > 0 Then
             For Each Dr As DataRow In Ds.Tables(0).Rows
-                ListBunCd.Add(BlankCheckValue(Dr("cust_bunrui"), TypeS.String))
-                cbo_con.Items.Add(BlankCheckValue(Dr("cust_bunrui"), TypeS.String))
+                ListBunCd.Add(BlankCheckValue(Dr("cust_bunrui"), TypeS.Str))
+                cbo_con.Items.Add(BlankCheckValue(Dr("cust_bunrui"), TypeS.Str))
             Next
         End If
         cbo_con.SelectedIndex = 0
@@ -1493,9 +1493,9 @@ Public Class Frm_search_cust
 
         If Ds.Tables(0).Rows.Count > 0 Then
             For Each Dr As DataRow In Ds.Tables(0).Rows
-                ListPriority.Add(BlankCheckValue(Dr("priority_cd"), TypeS.String))
-                ListPriority_Name.Add(BlankCheckValue(Dr("priority_name"), TypeS.String))
-                ListPriority_Color.Add(BlankCheckValue(Dr("colorcd"), TypeS.String))
+                ListPriority.Add(BlankCheckValue(Dr("priority_cd"), TypeS.Str))
+                ListPriority_Name.Add(BlankCheckValue(Dr("priority_name"), TypeS.Str))
+                ListPriority_Color.Add(BlankCheckValue(Dr("colorcd"), TypeS.Str))
             Next
         End If
 
@@ -1530,8 +1530,8 @@ Public Class Frm_search_cust
 
         If Ds.Tables(0).Rows.Count > 0 Then
             For Each Dr As DataRow In Ds.Tables(0).Rows
-                ListBunCd2.Add(BlankCheckValue(Dr("cust_bunrui2"), TypeS.String))
-                cbo_con2.Items.Add(BlankCheckValue(Dr("cust_bunrui2"), TypeS.String))
+                ListBunCd2.Add(BlankCheckValue(Dr("cust_bunrui2"), TypeS.Str))
+                cbo_con2.Items.Add(BlankCheckValue(Dr("cust_bunrui2"), TypeS.Str))
             Next
         End If
         cbo_con2.SelectedIndex = 0
@@ -1567,7 +1567,7 @@ Public Class Frm_search_cust
         Dim b As SolidBrush
         Try
             If e.Index > -1 Then
-                If BlankCheckValue(ListPriority_Color(e.Index), TypeS.String).ToString = "" Then
+                If BlankCheckValue(ListPriority_Color(e.Index), TypeS.Str).ToString = "" Then
                     b = New SolidBrush(e.ForeColor)
                 Else
                     b = New SolidBrush(ColorTranslator.FromHtml(ListPriority_Color(e.Index)))

@@ -76,13 +76,13 @@ Public Class Uct_cust_tanka
                 fps_list.AddRows(datarowindex, 1)
                 ' Columns: 0 product code, 1 name, 2 standard price, 3 agreed price, 4 hidden DB
                 ' code, 5 hidden change flag.
-                fps_list.Cells(datarowindex, 0).Value = BlankCheckValue(datadr("syohin_cd"), TypeS.s).ToString
-                fps_list.Cells(datarowindex, 1).Value = BlankCheckValue(datadr("syohin_name"), TypeS.s).ToString
-                fps_list.Cells(datarowindex, 2).Value = BlankCheckValue(datadr("tanka"), TypeS.n)
-                fps_list.Cells(datarowindex, 3).Value = BlankCheckValue(datadr("cust_tanka"), TypeS.n)
+                fps_list.Cells(datarowindex, 0).Value = BlankCheckValue(datadr("syohin_cd"), TypeS.Str).ToString
+                fps_list.Cells(datarowindex, 1).Value = BlankCheckValue(datadr("syohin_name"), TypeS.Str).ToString
+                fps_list.Cells(datarowindex, 2).Value = BlankCheckValue(datadr("tanka"), TypeS.Num)
+                fps_list.Cells(datarowindex, 3).Value = BlankCheckValue(datadr("cust_tanka"), TypeS.Num)
                 ' Column 4 repeats the code to mark the row as already stored. Empty there means
                 ' the row still needs an INSERT.
-                fps_list.Cells(datarowindex, 4).Value = BlankCheckValue(datadr("syohin_cd"), TypeS.s).ToString
+                fps_list.Cells(datarowindex, 4).Value = BlankCheckValue(datadr("syohin_cd"), TypeS.Str).ToString
                 fps_list.Cells(datarowindex, 5).Value = 0
                 datarowindex += 1
             Next
@@ -164,7 +164,7 @@ Public Class Uct_cust_tanka
             End If
             ' An empty or missing agreed price is saved as 0.
             If fps_list.Cells(ii, 3).Value <> Nothing Then
-                jje = BlankCheckValue(fps_list.Cells(ii, 3).Value, TypeS.n)
+                jje = BlankCheckValue(fps_list.Cells(ii, 3).Value, TypeS.Num)
             Else
                 jje = 0
             End If
@@ -351,12 +351,12 @@ Public Class Uct_cust_tanka
             If DoubleCheck(scd) = True Then
                 Dim rr As Integer = fps_list.RowCount
                 fps_list.AddRows(rr, 1)
-                fps_list.Cells(rr, 0).Value = BlankCheckValue(scd, TypeS.s).ToString
-                fps_list.Cells(rr, 1).Value = BlankCheckValue(syohinname(ii), TypeS.s).ToString
-                fps_list.Cells(rr, 2).Value = BlankCheckValue(syohintanka(ii), TypeS.n)
+                fps_list.Cells(rr, 0).Value = BlankCheckValue(scd, TypeS.Str).ToString
+                fps_list.Cells(rr, 1).Value = BlankCheckValue(syohinname(ii), TypeS.Str).ToString
+                fps_list.Cells(rr, 2).Value = BlankCheckValue(syohintanka(ii), TypeS.Num)
 
                 ' A new row's agreed price starts at the standard price.
-                fps_list.Cells(rr, 3).Value = BlankCheckValue(syohintanka(ii), TypeS.n)
+                fps_list.Cells(rr, 3).Value = BlankCheckValue(syohintanka(ii), TypeS.Num)
                 ' Empty DB code plus flag 1 makes the next save INSERT this row.
                 fps_list.Cells(rr, 4).Value = ""
                 fps_list.Cells(rr, 5).Value = 1
@@ -396,10 +396,10 @@ Public Class Uct_cust_tanka
                     ' The new price is based on the standard price in column 2, not the current
                     ' agreed price, so repeated changes do not compound. Example: standard 1,000
                     ' and 10 gives 900 here, or 990 in amount mode below.
-                    fps_list.Cells(ii, 3).Value = calcCommon.f_calchasusyori(BlankCheckValue(fps_list.Cells(ii, 2).Value, TypeS.n) * _
+                    fps_list.Cells(ii, 3).Value = calcCommon.f_calchasusyori(BlankCheckValue(fps_list.Cells(ii, 2).Value, TypeS.Num) * _
                                                                              ((100 - frm.idc_num) / 100), 0, frm.ii_hasu.ToString)
                 Else
-                    fps_list.Cells(ii, 3).Value = calcCommon.f_calchasusyori(BlankCheckValue(fps_list.Cells(ii, 2).Value, TypeS.n) - frm.idc_num, 0, frm.ii_hasu.ToString)
+                    fps_list.Cells(ii, 3).Value = calcCommon.f_calchasusyori(BlankCheckValue(fps_list.Cells(ii, 2).Value, TypeS.Num) - frm.idc_num, 0, frm.ii_hasu.ToString)
 
                 End If
                 ' Every row is flagged so the new prices are written on the next save.

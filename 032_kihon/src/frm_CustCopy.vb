@@ -114,18 +114,18 @@ Public Class frm_CustCopy
 
                         '表示内容
                         'お客様名
-                        objbuttonCelltype1.Text = CStr(BlankCheckValue(dr.Item("Customer_name"), TypeS.DbString))
+                        objbuttonCelltype1.Text = CStr(BlankCheckValue(dr.Item("Customer_name"), TypeS.Str))
                         fps_list.Cells(i_cnt, 0).CellType = objbuttonCelltype1
 
-                        objrowcnt.SetValue(i_cnt, 0, BlankCheckValue(dr.Item("Customer_name"), TypeS.DbString))
+                        objrowcnt.SetValue(i_cnt, 0, BlankCheckValue(dr.Item("Customer_name"), TypeS.Str))
                         '県
-                        objrowcnt.SetValue(i_cnt, 1, BlankCheckValue(dr.Item("Customer_add1"), TypeS.DbString))
+                        objrowcnt.SetValue(i_cnt, 1, BlankCheckValue(dr.Item("Customer_add1"), TypeS.Str))
                         '住所1
-                        objrowcnt.SetValue(i_cnt, 2, BlankCheckValue(dr.Item("Customer_add2"), TypeS.DbString))
+                        objrowcnt.SetValue(i_cnt, 2, BlankCheckValue(dr.Item("Customer_add2"), TypeS.Str))
                         '住所2
-                        objrowcnt.SetValue(i_cnt, 3, BlankCheckValue(dr.Item("Customer_add3"), TypeS.DbString))
+                        objrowcnt.SetValue(i_cnt, 3, BlankCheckValue(dr.Item("Customer_add3"), TypeS.Str))
                         '様方
-                        objrowcnt.SetValue(i_cnt, 4, BlankCheckValue(dr.Item("Customer_name2"), TypeS.DbString))
+                        objrowcnt.SetValue(i_cnt, 4, BlankCheckValue(dr.Item("Customer_name2"), TypeS.Str))
 
                         'お客様コード
                         l_wk = CLng(dr.Item("Customer_id"))
@@ -133,7 +133,7 @@ Public Class frm_CustCopy
                         ' Hidden columns 6 to 8 hold the raw id, the name and the exclusion flag
                         ' that ue_select reads back.
                         objrowcnt.SetValue(i_cnt, 6, l_wk)
-                        objrowcnt.SetValue(i_cnt, 7, BlankCheckValue(dr.Item("Customer_name"), TypeS.DbString))
+                        objrowcnt.SetValue(i_cnt, 7, BlankCheckValue(dr.Item("Customer_name"), TypeS.Str))
                         ' Only a flag of "1" counts as excluded; such rows are painted red.
                         If dr.Item("non_search_flg") = "1" Then
                             objrowcnt.SetValue(i_cnt, 8, True)

@@ -1075,7 +1075,7 @@ Public Class Frm_siborikomi
             Dim dr As DataRow
             For Each dr In DS.Tables(0).Rows
                 ' The item text is the category value itself, and ue_ok and SetData rely on that.
-                Me.ckxlb_cust_bunrui.Items.Add(BlankCheckValue(dr("cust_bunrui"), TypeS.TypeString), False)
+                Me.ckxlb_cust_bunrui.Items.Add(BlankCheckValue(dr("cust_bunrui"), TypeS.Str), False)
             Next
         End If
 
@@ -1099,7 +1099,7 @@ Public Class Frm_siborikomi
             Dim dr As DataRow
             For Each dr In DS.Tables(0).Rows
                 ' The item text is the category value itself, and ue_ok and SetData rely on that.
-                Me.ckxlb_cust_bunrui2.Items.Add(BlankCheckValue(dr("cust_bunrui2"), TypeS.TypeString), False)
+                Me.ckxlb_cust_bunrui2.Items.Add(BlankCheckValue(dr("cust_bunrui2"), TypeS.Str), False)
             Next
         End If
 
@@ -1124,8 +1124,8 @@ Public Class Frm_siborikomi
 
             For Each dr In DS.Tables(0).Rows
                 '別のリストでコードを保持
-                ListSyohin.Add(BlankCheckValue(dr("syohin_cd"), TypeS.TypeString))
-                Me.ckxlb_syohin.Items.Add(BlankCheckValue(dr("syohin_name"), TypeS.TypeString), False)
+                ListSyohin.Add(BlankCheckValue(dr("syohin_cd"), TypeS.Str))
+                Me.ckxlb_syohin.Items.Add(BlankCheckValue(dr("syohin_name"), TypeS.Str), False)
             Next
         End If
 
@@ -1149,8 +1149,8 @@ Public Class Frm_siborikomi
             Dim dr As DataRow
             For Each dr In DS.Tables(0).Rows
                 '別のリストでコードを保持
-                ListSyoBunrui.Add(BlankCheckValue(dr("hinsyu_cd"), TypeS.TypeString))
-                Me.ckxlb_syo_bunrui.Items.Add(BlankCheckValue(dr("hinsyu_name"), TypeS.TypeString), False)
+                ListSyoBunrui.Add(BlankCheckValue(dr("hinsyu_cd"), TypeS.Str))
+                Me.ckxlb_syo_bunrui.Items.Add(BlankCheckValue(dr("hinsyu_name"), TypeS.Str), False)
             Next
         End If
 
@@ -1411,8 +1411,8 @@ Public Class Frm_siborikomi
             For Each dr In DS.Tables(0).Rows
                 ' Code and name are added in the same loop, so ListPriority(i) is the code of list
                 ' item i.
-                ListPriority.Add(BlankCheckValue(dr("priority_cd"), TypeS.TypeString))
-                Me.ckxlb_priority.Items.Add(BlankCheckValue(dr("priority_name"), TypeS.TypeString), False)
+                ListPriority.Add(BlankCheckValue(dr("priority_cd"), TypeS.Str))
+                Me.ckxlb_priority.Items.Add(BlankCheckValue(dr("priority_name"), TypeS.Str), False)
             Next
         End If
 

@@ -55,18 +55,18 @@ Public Class Uct_lookup_cust
 
                 Dim btn As New FarPoint.Win.Spread.CellType.ButtonCellType
                 btn.ShadowSize = 3
-                btn.Text = cmnModule.BlankCheckValue(dr("Customer_name"), cmnModule.TypeS.StringType)
+                btn.Text = cmnModule.BlankCheckValue(dr("Customer_name"), cmnModule.TypeS.Str)
                 ' Column 0 shows the name only as button text and sets no cell value, so column 14
                 ' keeps the name as a value.
                 Me.fps_list.Cells(irow, 0).CellType = btn
-                Me.fps_list.Cells(irow, 1).Value = cmnModule.BlankCheckValue(dr("Customer_zip"), cmnModule.TypeS.StringType)
-                Me.fps_list.Cells(irow, 2).Value = cmnModule.BlankCheckValue(dr("Customer_add2"), cmnModule.TypeS.StringType)
-                Me.fps_list.Cells(irow, 3).Value = cmnModule.BlankCheckValue(dr("Customer_tel"), cmnModule.TypeS.StringType)
-                Me.fps_list.Cells(irow, 4).Value = cmnModule.BlankCheckValue(dr("Customer_name2"), cmnModule.TypeS.StringType)
-                Me.fps_list.Cells(irow, 5).Value = cmnModule.BlankCheckValue(dr("Customer_kana"), cmnModule.TypeS.StringType)
-                Me.fps_list.Cells(irow, 6).Value = cmnModule.BlankCheckValue(dr("Customer_add1"), cmnModule.TypeS.StringType)
-                Me.fps_list.Cells(irow, 7).Value = cmnModule.BlankCheckValue(dr("Customer_add3"), cmnModule.TypeS.StringType)
-                Me.fps_list.Cells(irow, 8).Value = cmnModule.BlankCheckValue(dr("Customer_fax"), cmnModule.TypeS.StringType)
+                Me.fps_list.Cells(irow, 1).Value = cmnModule.BlankCheckValue(dr("Customer_zip"), cmnModule.TypeS.Str)
+                Me.fps_list.Cells(irow, 2).Value = cmnModule.BlankCheckValue(dr("Customer_add2"), cmnModule.TypeS.Str)
+                Me.fps_list.Cells(irow, 3).Value = cmnModule.BlankCheckValue(dr("Customer_tel"), cmnModule.TypeS.Str)
+                Me.fps_list.Cells(irow, 4).Value = cmnModule.BlankCheckValue(dr("Customer_name2"), cmnModule.TypeS.Str)
+                Me.fps_list.Cells(irow, 5).Value = cmnModule.BlankCheckValue(dr("Customer_kana"), cmnModule.TypeS.Str)
+                Me.fps_list.Cells(irow, 6).Value = cmnModule.BlankCheckValue(dr("Customer_add1"), cmnModule.TypeS.Str)
+                Me.fps_list.Cells(irow, 7).Value = cmnModule.BlankCheckValue(dr("Customer_add3"), cmnModule.TypeS.Str)
+                Me.fps_list.Cells(irow, 8).Value = cmnModule.BlankCheckValue(dr("Customer_fax"), cmnModule.TypeS.Str)
                 '文字書式設定
                 Dim cust_id As Long = CLng(dr("Customer_id"))
                 ' Zero-pads the id for display, so 42 shows as "000042".
@@ -89,7 +89,7 @@ Public Class Uct_lookup_cust
                 End If
 
                 Me.fps_list.Cells(irow, 13).Value = cust_id
-                Me.fps_list.Cells(irow, 14).Value = cmnModule.BlankCheckValue(dr("Customer_name"), cmnModule.TypeS.StringType)
+                Me.fps_list.Cells(irow, 14).Value = cmnModule.BlankCheckValue(dr("Customer_name"), cmnModule.TypeS.Str)
                 irow += 1
 
             Next

@@ -353,14 +353,14 @@ Public Class Uct_lookup_name
 
       '行追加
       fps_list.AddRows(ll_row, 1)
-      fps_list.Cells(ll_row, 1).Value = BlankCheckValue(ls_name1, TypeS.TypeString)
-      fps_list.Cells(ll_row, 2).Value = BlankCheckValue(ls_tel, TypeS.TypeString)
-      fps_list.Cells(ll_row, 3).Value = BlankCheckValue(ls_zip, TypeS.TypeString)
-      fps_list.Cells(ll_row, 4).Value = BlankCheckValue(ls_pref, TypeS.TypeString)
+      fps_list.Cells(ll_row, 1).Value = BlankCheckValue(ls_name1, TypeS.Str)
+      fps_list.Cells(ll_row, 2).Value = BlankCheckValue(ls_tel, TypeS.Str)
+      fps_list.Cells(ll_row, 3).Value = BlankCheckValue(ls_zip, TypeS.Str)
+      fps_list.Cells(ll_row, 4).Value = BlankCheckValue(ls_pref, TypeS.Str)
       ' City and town share one column, and address 1 and 2 share the next.
-      fps_list.Cells(ll_row, 5).Value = BlankCheckValue(ls_city, TypeS.TypeString) + BlankCheckValue(ls_town, TypeS.TypeString)
-      fps_list.Cells(ll_row, 6).Value = BlankCheckValue(ls_add1, TypeS.TypeString) + BlankCheckValue(ls_add2, TypeS.TypeString)
-      fps_list.Cells(ll_row, 7).Value = BlankCheckValue(ls_name2, TypeS.TypeString)
+      fps_list.Cells(ll_row, 5).Value = BlankCheckValue(ls_city, TypeS.Str) + BlankCheckValue(ls_town, TypeS.Str)
+      fps_list.Cells(ll_row, 6).Value = BlankCheckValue(ls_add1, TypeS.Str) + BlankCheckValue(ls_add2, TypeS.Str)
+      fps_list.Cells(ll_row, 7).Value = BlankCheckValue(ls_name2, TypeS.Str)
 
       ll_row = ll_row + 1
     Next
@@ -378,13 +378,13 @@ Public Class Uct_lookup_name
 
       '行追加
       fps_list.AddRows(ll_row, 1)
-      fps_list.Cells(ll_row, 1).Value = BlankCheckValue(ls_name1, TypeS.TypeString)
-      fps_list.Cells(ll_row, 2).Value = BlankCheckValue(ls_tel, TypeS.TypeString)
-      fps_list.Cells(ll_row, 3).Value = BlankCheckValue(ls_zip, TypeS.TypeString)
-      fps_list.Cells(ll_row, 4).Value = BlankCheckValue(ls_pref, TypeS.TypeString)
-      fps_list.Cells(ll_row, 5).Value = BlankCheckValue(ls_city, TypeS.TypeString) + BlankCheckValue(ls_town, TypeS.TypeString)
-      fps_list.Cells(ll_row, 6).Value = BlankCheckValue(ls_add1, TypeS.TypeString) + BlankCheckValue(ls_add2, TypeS.TypeString)
-      fps_list.Cells(ll_row, 7).Value = BlankCheckValue(ls_name2, TypeS.TypeString)
+      fps_list.Cells(ll_row, 1).Value = BlankCheckValue(ls_name1, TypeS.Str)
+      fps_list.Cells(ll_row, 2).Value = BlankCheckValue(ls_tel, TypeS.Str)
+      fps_list.Cells(ll_row, 3).Value = BlankCheckValue(ls_zip, TypeS.Str)
+      fps_list.Cells(ll_row, 4).Value = BlankCheckValue(ls_pref, TypeS.Str)
+      fps_list.Cells(ll_row, 5).Value = BlankCheckValue(ls_city, TypeS.Str) + BlankCheckValue(ls_town, TypeS.Str)
+      fps_list.Cells(ll_row, 6).Value = BlankCheckValue(ls_add1, TypeS.Str) + BlankCheckValue(ls_add2, TypeS.Str)
+      fps_list.Cells(ll_row, 7).Value = BlankCheckValue(ls_name2, TypeS.Str)
 
       ll_row = ll_row + 1
     Next

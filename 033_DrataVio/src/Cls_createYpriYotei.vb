@@ -354,7 +354,7 @@ Public Class Cls_createYpriYotei
                         Case Else
                             aKMK(3) = New cKoumoku.sKMK("注意", 2, "X", False, "")
                     End Select
-                    aKMK(4) = New cKoumoku.sKMK("伝票個数", 3, "9", False, BlankCheckValue(dr("小口枚数"), TypeS.num))
+                    aKMK(4) = New cKoumoku.sKMK("伝票個数", 3, "9", False, BlankCheckValue(dr("小口枚数"), TypeS.Num))
                     aKMK(5) = New cKoumoku.sKMK("お問い合わせ番号", 16, "9", False, dr("問合せ番号"))
                     ' 11-digit order number plus 5-digit sort number, 16 characters in all; for
                     ' example Denno 1234 with sort_no 2 gives "0000000123400002". PadLeft never
@@ -362,7 +362,7 @@ Public Class Cls_createYpriYotei
                     aKMK(6) = New cKoumoku.sKMK("お客様側管理番号", 16, "X", False, BlankCheckValue(dr("受付番号")).ToString.PadLeft(11, "0"c) & BlankCheckValue(dr("順番号")).ToString.PadLeft(5, "0"c))
                     ' The representative inquiry number is filled only when there is more than one
                     ' parcel piece, 小口枚数 above zero.
-                    If BlankCheckValue(dr("小口枚数"), TypeS.num) > 0 Then
+                    If BlankCheckValue(dr("小口枚数"), TypeS.Num) > 0 Then
                         aKMK(7) = New cKoumoku.sKMK("複数個口代表お問い合わせ番号", 16, "9", False, dr("問合せ番号"))
                     Else
                         aKMK(7) = New cKoumoku.sKMK("複数個口代表お問い合わせ番号", 16, "9", False, "")

@@ -296,7 +296,7 @@ Public Class Cpt_A4_laser
             End If
 
             Dim siwake_cd As String
-            If BlankCheckValue(dro("siwake_cd").ToString(), TypeS.StringType) = "" Then
+            If BlankCheckValue(dro("siwake_cd").ToString(), TypeS.Str) = "" Then
                 siwake_cd = ""
             Else
                 ' The code drops the first character and keeps the next six. It needs at least 7
@@ -345,31 +345,31 @@ Public Class Cpt_A4_laser
 
             '届け先
             '電話
-            rprt.stringLC("TEL." + BlankCheckValue(dro("todoke_tel"), TypeS.StringType), CType(x, Decimal) + 0.3, y + 1.2, 11, 3.5, 0.5)
+            rprt.stringLC("TEL." + BlankCheckValue(dro("todoke_tel"), TypeS.Str), CType(x, Decimal) + 0.3, y + 1.2, 11, 3.5, 0.5)
 
             '郵便番号
-            If BlankCheckValue(dro("todoke_zip"), TypeS.StringType) = "" Then
+            If BlankCheckValue(dro("todoke_zip"), TypeS.Str) = "" Then
                 kentai = ""
             Else
                 ' The zip is split 3-4. Example: '9999999' prints as "〒999-9999". Mid returns what
                 ' exists on a short value instead of throwing.
-                kentai = "〒" & Mid(BlankCheckValue(dro("todoke_zip"), TypeS.StringType), 1, 3) & "-" & Mid(BlankCheckValue(dro("todoke_zip"), TypeS.StringType), 4)
+                kentai = "〒" & Mid(BlankCheckValue(dro("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dro("todoke_zip"), TypeS.Str), 4)
             End If
             rprt.stringLC(kentai, CType(x, Decimal) + 0.3 + 3.5, y + 1.2, 9, 1.5, 0.5)
 
             '住所
-            kentai = BlankCheckValue(dro("todoke_add1"), TypeS.StringType) + vbCrLf + BlankCheckValue(dro("todoke_add2"), TypeS.StringType)
+            kentai = BlankCheckValue(dro("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dro("todoke_add2"), TypeS.Str)
             rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 1.6, 10, 5, 1.1)
 
             '会社
-            kentai = BlankCheckValue(dro("todoke_name2"), TypeS.StringType)
+            kentai = BlankCheckValue(dro("todoke_name2"), TypeS.Str)
             rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 2.8, 10, 5, 0.4)
 
             '氏名
-            kentai = BlankCheckValue(dro("todoke_name"), TypeS.StringType) + " "
+            kentai = BlankCheckValue(dro("todoke_name"), TypeS.Str) + " "
             ' Honorific codes are "001" 様, "002" 御中 and "003" 先生. Any other value, including
             ' empty, falls back to 様.
-            Select Case BlankCheckValue(dro("todoke_keisyo"), TypeS.StringType)
+            Select Case BlankCheckValue(dro("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     kentai += "様"
                 Case "002"
@@ -393,28 +393,28 @@ Public Class Cpt_A4_laser
                         '荷受人
 
                         '電話
-                        rprt.stringLC("TEL." + BlankCheckValue(dro("irai_tel"), TypeS.StringType), CType(x, Decimal) + 0.3, y + 3.7, 8, 2.2, 0.3)
+                        rprt.stringLC("TEL." + BlankCheckValue(dro("irai_tel"), TypeS.Str), CType(x, Decimal) + 0.3, y + 3.7, 8, 2.2, 0.3)
 
                         '郵便番号
-                        If BlankCheckValue(dro("irai_zip"), TypeS.StringType) = "" Then
+                        If BlankCheckValue(dro("irai_zip"), TypeS.Str) = "" Then
                             kentai = ""
                         Else
-                            kentai = "〒" & Mid(BlankCheckValue(dro("irai_zip"), TypeS.StringType), 1, 3) & "-" & Mid(BlankCheckValue(dro("irai_zip"), TypeS.StringType), 4)
+                            kentai = "〒" & Mid(BlankCheckValue(dro("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dro("irai_zip"), TypeS.Str), 4)
                         End If
                         rprt.stringLC(kentai, CType(x, Decimal) + 0.3 + 3.4, y + 3.7, 8, 1.2, 0.3)
 
 
                         '住所
-                        kentai = BlankCheckValue(dro("irai_add1"), TypeS.StringType) + vbCrLf + BlankCheckValue(dro("irai_add2"), TypeS.StringType)
+                        kentai = BlankCheckValue(dro("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dro("irai_add2"), TypeS.Str)
                         rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 3.9, 9, 5, 0.6)
 
                         '会社
-                        kentai = BlankCheckValue(dro("irai_name2"), TypeS.StringType)
+                        kentai = BlankCheckValue(dro("irai_name2"), TypeS.Str)
                         rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 4.5, 9, 5, 0.3)
 
                         '氏名
-                        kentai = BlankCheckValue(dro("irai_name"), TypeS.StringType) + " "
-                        Select Case BlankCheckValue(dro("irai_keisyo"), TypeS.StringType)
+                        kentai = BlankCheckValue(dro("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(dro("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 kentai += "様"
                             Case "002"
@@ -430,53 +430,53 @@ Public Class Cpt_A4_laser
                         '弊社
 
                         '電話
-                        rprt.stringLC("TEL." + BlankCheckValue(dro("company_tel"), TypeS.StringType), CType(x, Decimal) + 0.3, y + 3.7, 8, 2.2, 0.3)
+                        rprt.stringLC("TEL." + BlankCheckValue(dro("company_tel"), TypeS.Str), CType(x, Decimal) + 0.3, y + 3.7, 8, 2.2, 0.3)
 
                         '郵便番号
-                        If BlankCheckValue(dro("company_zip"), TypeS.StringType) = "" Then
+                        If BlankCheckValue(dro("company_zip"), TypeS.Str) = "" Then
                             kentai = ""
                         Else
-                            kentai = "〒" & Mid(BlankCheckValue(dro("company_zip"), TypeS.StringType), 1, 3) & "-" & Mid(BlankCheckValue(dro("company_zip"), TypeS.StringType), 4)
+                            kentai = "〒" & Mid(BlankCheckValue(dro("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dro("company_zip"), TypeS.Str), 4)
                         End If
                         rprt.stringLC(kentai, CType(x, Decimal) + 0.3 + 3.4, y + 3.7, 8, 1.2, 0.3)
 
                         '住所
-                        kentai = BlankCheckValue(dro("company_add1"), TypeS.StringType) + vbCrLf + BlankCheckValue(dro("company_add2"), TypeS.StringType)
+                        kentai = BlankCheckValue(dro("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dro("company_add2"), TypeS.Str)
                         rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 3.9, 9, 5, 0.6)
 
                         '会社
-                        kentai = BlankCheckValue(dro("company_name"), TypeS.StringType)
+                        kentai = BlankCheckValue(dro("company_name"), TypeS.Str)
                         rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 4.5, 9, 5, 0.3)
 
                         '氏名
-                        kentai = BlankCheckValue(dro("daihyo_name"), TypeS.StringType) + " "
+                        kentai = BlankCheckValue(dro("daihyo_name"), TypeS.Str) + " "
                         rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 4.8, 10, 5, 0.3)
 
                 End Select
 
             Else
                 '電話
-                rprt.stringLC("TEL." + BlankCheckValue(dro("irai_tel"), TypeS.StringType), CType(x, Decimal) + 0.3, y + 3.7, 8, 2.2, 0.3)
+                rprt.stringLC("TEL." + BlankCheckValue(dro("irai_tel"), TypeS.Str), CType(x, Decimal) + 0.3, y + 3.7, 8, 2.2, 0.3)
 
                 '郵便番号
-                If BlankCheckValue(dro("irai_zip"), TypeS.StringType) = "" Then
+                If BlankCheckValue(dro("irai_zip"), TypeS.Str) = "" Then
                     kentai = ""
                 Else
-                    kentai = "〒" & Mid(BlankCheckValue(dro("irai_zip"), TypeS.StringType), 1, 3) & "-" & Mid(BlankCheckValue(dro("irai_zip"), TypeS.StringType), 4)
+                    kentai = "〒" & Mid(BlankCheckValue(dro("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dro("irai_zip"), TypeS.Str), 4)
                 End If
                 rprt.stringLC(kentai, CType(x, Decimal) + 0.3 + 3.4, y + 3.7, 8, 1.2, 0.3)
 
                 '住所
-                kentai = BlankCheckValue(dro("irai_add1"), TypeS.StringType) + vbCrLf + BlankCheckValue(dro("irai_add2"), TypeS.StringType)
+                kentai = BlankCheckValue(dro("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dro("irai_add2"), TypeS.Str)
                 rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 3.9, 9, 5, 0.6)
 
                 '会社
-                kentai = BlankCheckValue(dro("irai_name2"), TypeS.StringType)
+                kentai = BlankCheckValue(dro("irai_name2"), TypeS.Str)
                 rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 4.5, 9, 5, 0.3)
 
                 '氏名
-                kentai = BlankCheckValue(dro("irai_name"), TypeS.StringType) + " "
-                Select Case BlankCheckValue(dro("irai_keisyo"), TypeS.StringType)
+                kentai = BlankCheckValue(dro("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(dro("irai_keisyo"), TypeS.Str)
                     Case "001"
                         kentai += "様"
                     Case "002"
@@ -493,35 +493,35 @@ Public Class Cpt_A4_laser
             If dro("print_flg1").ToString() = "1" Then
                 ' The quantity is appended only when it is non-zero. Example: 9999 gives "name ×
                 ' 9999", and 0 gives the name alone.
-                kentai = BlankCheckValue(BlankCheckValue(dro("syohin_name1"), TypeS.StringType) & IIf(BlankCheckValue(dro("Syohin_su1"), TypeS.DecimalType) = 0, "", " × " + BlankCheckValue(dro("Syohin_su1"), TypeS.DecimalType).ToString()), TypeS.StringType)
+                kentai = BlankCheckValue(BlankCheckValue(dro("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dro("Syohin_su1"), TypeS.Num) = 0, "", " × " + BlankCheckValue(dro("Syohin_su1"), TypeS.Num).ToString()), TypeS.Str)
                 rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 5.1, 8, 2.6, 0.45)
             End If
 
             '品名２
             If dro("print_flg2").ToString() = "1" Then
-                kentai = BlankCheckValue(BlankCheckValue(dro("syohin_name2"), TypeS.StringType) & IIf(BlankCheckValue(dro("Syohin_su2"), TypeS.DecimalType) = 0, "", " × " + BlankCheckValue(dro("Syohin_su2"), TypeS.DecimalType).ToString()), TypeS.StringType)
+                kentai = BlankCheckValue(BlankCheckValue(dro("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dro("Syohin_su2"), TypeS.Num) = 0, "", " × " + BlankCheckValue(dro("Syohin_su2"), TypeS.Num).ToString()), TypeS.Str)
                 rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 5.5, 8, 2.6, 0.45)
             End If
 
             '品名３
             If dro("print_flg3").ToString() = "1" Then
-                kentai = BlankCheckValue(BlankCheckValue(dro("syohin_name3"), TypeS.StringType) & IIf(BlankCheckValue(dro("Syohin_su3"), TypeS.DecimalType) = 0, "", " × " + BlankCheckValue(dro("Syohin_su3"), TypeS.DecimalType).ToString()), TypeS.StringType)
+                kentai = BlankCheckValue(BlankCheckValue(dro("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dro("Syohin_su3"), TypeS.Num) = 0, "", " × " + BlankCheckValue(dro("Syohin_su3"), TypeS.Num).ToString()), TypeS.Str)
                 rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 5.9, 8, 2.6, 0.45)
             End If
 
             '摘要
             If dro("tekiyo_print_kbn").ToString() = "1" Then
-                kentai = BlankCheckValue(dro("tekiyo"), TypeS.StringType)
+                kentai = BlankCheckValue(dro("tekiyo"), TypeS.Str)
                 rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 6.5, 8, 2.6, 0.6)
             End If
             '熨斗
             If dro("nosi_print_kbn").ToString() = "1" Then
-                kentai = BlankCheckValue(dro("nosi"), TypeS.StringType)
+                kentai = BlankCheckValue(dro("nosi"), TypeS.Str)
                 rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 7.1, 8, 2.6, 0.3)
             End If
 
             'トレーサビリティ
-            Dim toiawase As String = BlankCheckValue(dro("toiawase"), TypeS.StringType)
+            Dim toiawase As String = BlankCheckValue(dro("toiawase"), TypeS.Str)
 
             '受付ナンバー
             If toiawase <> "" Then
@@ -552,9 +552,9 @@ Public Class Cpt_A4_laser
                 ' Only the last two digits of the year are printed. Example: 2024 gives "24".
                 ' PadLeft keeps Substring from throwing on short values. Months and days are
                 ' padded with a space, not a zero.
-                rprt.stringCC(BlankCheckValue(dro("ukedt_yy"), TypeS.StringType).ToString().PadLeft(4, " "c).Substring(2, 2), CType(x, Decimal) + 7.0, y + 1.6, 0.4, 0.3, 6)
-                rprt.stringCC(BlankCheckValue(dro("ukedt_mm"), TypeS.StringType).ToString().PadLeft(2, " "c), CType(x, Decimal) + 7.6, y + 1.6, 0.4, 0.3, 6)
-                rprt.stringCC(BlankCheckValue(dro("ukedt_dd"), TypeS.StringType).ToString().PadLeft(2, " "c), CType(x, Decimal) + 8.2, y + 1.6, 0.4, 0.3, 6)
+                rprt.stringCC(BlankCheckValue(dro("ukedt_yy"), TypeS.Str).ToString().PadLeft(4, " "c).Substring(2, 2), CType(x, Decimal) + 7.0, y + 1.6, 0.4, 0.3, 6)
+                rprt.stringCC(BlankCheckValue(dro("ukedt_mm"), TypeS.Str).ToString().PadLeft(2, " "c), CType(x, Decimal) + 7.6, y + 1.6, 0.4, 0.3, 6)
+                rprt.stringCC(BlankCheckValue(dro("ukedt_dd"), TypeS.Str).ToString().PadLeft(2, " "c), CType(x, Decimal) + 8.2, y + 1.6, 0.4, 0.3, 6)
             End If
 
             ' In VB a DBNull's empty ToString compares equal to Nothing, so a null kibo_dt prints
@@ -638,14 +638,14 @@ Public Class Cpt_A4_laser
 
 
 
-            kentai = BlankCheckValue(dro("lcd"), TypeS.StringType)
+            kentai = BlankCheckValue(dro("lcd"), TypeS.Str)
             rprt.stringLT(kentai, CType(x, Decimal) + 0.2, y + 8.4, 7, 1, 0.3)
 
             '有効期限
             Dim kigen_dt As DateTime = DateTime.Today.AddDays(29)
             rprt.stringLT(kigen_dt.Year.ToString().Substring(2, 2) + "年" + kigen_dt.Month.ToString("00") + "月" + kigen_dt.Day.ToString("00") + "日迄", CType(x, Decimal) + 0.2, y + 8.7, 7, 2.2, 0.4)
 
-            rprt.stringLT(BlankCheckValue(dro("hakosize"), TypeS.StringType).ToString(), CType(x, Decimal) + 2.4, y + 8.5, 12, 1, 0.5)
+            rprt.stringLT(BlankCheckValue(dro("hakosize"), TypeS.Str).ToString(), CType(x, Decimal) + 2.4, y + 8.5, 12, 1, 0.5)
 
             '段の受領印
             rprt.stringCC("受領印", CType(x, Decimal) + 4.1, y + 6.3, 1, 0.3, 8)
@@ -655,27 +655,27 @@ Public Class Cpt_A4_laser
 
 
             '電話
-            rprt.stringLC("TEL." + BlankCheckValue(dro("todoke_tel"), TypeS.StringType), CType(x, Decimal) + 0.3, y + 9.6, 11, 3.5, 0.5)
+            rprt.stringLC("TEL." + BlankCheckValue(dro("todoke_tel"), TypeS.Str), CType(x, Decimal) + 0.3, y + 9.6, 11, 3.5, 0.5)
 
             '郵便番号
-            If BlankCheckValue(dro("todoke_zip"), TypeS.StringType) = "" Then
+            If BlankCheckValue(dro("todoke_zip"), TypeS.Str) = "" Then
                 kentai = ""
             Else
-                kentai = "〒" & Mid(BlankCheckValue(dro("todoke_zip"), TypeS.StringType), 1, 3) & "-" & Mid(BlankCheckValue(dro("todoke_zip"), TypeS.StringType), 4)
+                kentai = "〒" & Mid(BlankCheckValue(dro("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dro("todoke_zip"), TypeS.Str), 4)
             End If
             rprt.stringLC(kentai, CType(x, Decimal) + 0.3 + 3.4, y + 9.6, 9, 1.5, 0.5)
 
             '住所
-            kentai = BlankCheckValue(dro("todoke_add1"), TypeS.StringType) + vbCrLf + BlankCheckValue(dro("todoke_add2"), TypeS.StringType)
+            kentai = BlankCheckValue(dro("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dro("todoke_add2"), TypeS.Str)
             rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 10, 10, 5, 1.1)
 
             '会社
-            kentai = BlankCheckValue(dro("todoke_name2"), TypeS.StringType)
+            kentai = BlankCheckValue(dro("todoke_name2"), TypeS.Str)
             rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 11.2, 10, 5, 0.4)
 
             '氏名
-            kentai = BlankCheckValue(dro("todoke_name"), TypeS.StringType) + " "
-            Select Case BlankCheckValue(dro("todoke_keisyo"), TypeS.StringType)
+            kentai = BlankCheckValue(dro("todoke_name"), TypeS.Str) + " "
+            Select Case BlankCheckValue(dro("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     kentai += "様"
                 Case "002"
@@ -694,28 +694,28 @@ Public Class Cpt_A4_laser
                         '荷受人
 
                         '電話
-                        rprt.stringLC("TEL." + BlankCheckValue(dro("irai_tel"), TypeS.StringType), CType(x, Decimal) + 0.3, y + 12.1, 8, 2.2, 0.3)
+                        rprt.stringLC("TEL." + BlankCheckValue(dro("irai_tel"), TypeS.Str), CType(x, Decimal) + 0.3, y + 12.1, 8, 2.2, 0.3)
 
                         '郵便番号
-                        If BlankCheckValue(dro("irai_zip"), TypeS.StringType) = "" Then
+                        If BlankCheckValue(dro("irai_zip"), TypeS.Str) = "" Then
                             kentai = ""
                         Else
-                            kentai = "〒" & Mid(BlankCheckValue(dro("irai_zip"), TypeS.StringType), 1, 3) & "-" & Mid(BlankCheckValue(dro("irai_zip"), TypeS.StringType), 4)
+                            kentai = "〒" & Mid(BlankCheckValue(dro("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dro("irai_zip"), TypeS.Str), 4)
                         End If
                         rprt.stringLC(kentai, CType(x, Decimal) + 0.3 + 3.4, y + 12.1, 8, 1.2, 0.3)
 
 
                         '住所
-                        kentai = BlankCheckValue(dro("irai_add1"), TypeS.StringType) + vbCrLf + BlankCheckValue(dro("irai_add2"), TypeS.StringType)
+                        kentai = BlankCheckValue(dro("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dro("irai_add2"), TypeS.Str)
                         rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 12.3, 9, 5, 0.6)
 
                         '会社
-                        kentai = BlankCheckValue(dro("irai_name2"), TypeS.StringType)
+                        kentai = BlankCheckValue(dro("irai_name2"), TypeS.Str)
                         rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 12.9, 9, 5, 0.3)
 
                         '氏名
-                        kentai = BlankCheckValue(dro("irai_name"), TypeS.StringType) + " "
-                        Select Case BlankCheckValue(dro("irai_keisyo"), TypeS.StringType)
+                        kentai = BlankCheckValue(dro("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(dro("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 kentai += "様"
                             Case "002"
@@ -732,53 +732,53 @@ Public Class Cpt_A4_laser
                         '弊社
 
                         '電話
-                        rprt.stringLC("TEL." + BlankCheckValue(dro("company_tel"), TypeS.StringType), CType(x, Decimal) + 0.3, y + 12.1, 8, 2.2, 0.3)
+                        rprt.stringLC("TEL." + BlankCheckValue(dro("company_tel"), TypeS.Str), CType(x, Decimal) + 0.3, y + 12.1, 8, 2.2, 0.3)
 
                         '郵便番号
-                        If BlankCheckValue(dro("company_zip"), TypeS.StringType) = "" Then
+                        If BlankCheckValue(dro("company_zip"), TypeS.Str) = "" Then
                             kentai = ""
                         Else
-                            kentai = "〒" & Mid(BlankCheckValue(dro("company_zip"), TypeS.StringType), 1, 3) & "-" & Mid(BlankCheckValue(dro("company_zip"), TypeS.StringType), 4)
+                            kentai = "〒" & Mid(BlankCheckValue(dro("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dro("company_zip"), TypeS.Str), 4)
                         End If
                         rprt.stringLC(kentai, CType(x, Decimal) + 0.3 + 3.4, y + 12.1, 8, 1.2, 0.3)
 
                         '住所
-                        kentai = BlankCheckValue(dro("company_add1"), TypeS.StringType) + vbCrLf + BlankCheckValue(dro("company_add2"), TypeS.StringType)
+                        kentai = BlankCheckValue(dro("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dro("company_add2"), TypeS.Str)
                         rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 12.3, 9, 5, 0.6)
 
                         '会社
-                        kentai = BlankCheckValue(dro("company_name"), TypeS.StringType)
+                        kentai = BlankCheckValue(dro("company_name"), TypeS.Str)
                         rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 12.9, 9, 5, 0.3)
 
                         '氏名
-                        kentai = BlankCheckValue(dro("daihyo_name"), TypeS.StringType) + " "
+                        kentai = BlankCheckValue(dro("daihyo_name"), TypeS.Str) + " "
                         rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 13.2, 10, 5, 0.3)
 
                 End Select
 
             Else
                 '電話
-                rprt.stringLC("TEL." + BlankCheckValue(dro("irai_tel"), TypeS.StringType), CType(x, Decimal) + 0.3, y + 12.1, 8, 2.2, 0.3)
+                rprt.stringLC("TEL." + BlankCheckValue(dro("irai_tel"), TypeS.Str), CType(x, Decimal) + 0.3, y + 12.1, 8, 2.2, 0.3)
 
                 '郵便番号
-                If BlankCheckValue(dro("irai_zip"), TypeS.StringType) = "" Then
+                If BlankCheckValue(dro("irai_zip"), TypeS.Str) = "" Then
                     kentai = ""
                 Else
-                    kentai = "〒" & Mid(BlankCheckValue(dro("irai_zip"), TypeS.StringType), 1, 3) & "-" & Mid(BlankCheckValue(dro("irai_zip"), TypeS.StringType), 4)
+                    kentai = "〒" & Mid(BlankCheckValue(dro("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dro("irai_zip"), TypeS.Str), 4)
                 End If
                 rprt.stringLC(kentai, CType(x, Decimal) + 0.3 + 3.4, y + 12.1, 8, 1.2, 0.3)
 
                 '住所
-                kentai = BlankCheckValue(dro("irai_add1"), TypeS.StringType) + vbCrLf + BlankCheckValue(dro("irai_add2"), TypeS.StringType)
+                kentai = BlankCheckValue(dro("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dro("irai_add2"), TypeS.Str)
                 rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 12.3, 9, 5, 0.6)
 
                 '会社
-                kentai = BlankCheckValue(dro("irai_name2"), TypeS.StringType)
+                kentai = BlankCheckValue(dro("irai_name2"), TypeS.Str)
                 rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 12.9, 9, 5, 0.3)
 
                 '氏名
-                kentai = BlankCheckValue(dro("irai_name"), TypeS.StringType) + " "
-                Select Case BlankCheckValue(dro("irai_keisyo"), TypeS.StringType)
+                kentai = BlankCheckValue(dro("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(dro("irai_keisyo"), TypeS.Str)
                     Case "001"
                         kentai += "様"
                     Case "002"
@@ -794,30 +794,30 @@ Public Class Cpt_A4_laser
 
             '品名１
             If dro("print_flg1").ToString() = "1" Then
-                kentai = BlankCheckValue(BlankCheckValue(dro("syohin_name1"), TypeS.StringType) & IIf(BlankCheckValue(dro("Syohin_su1"), TypeS.DecimalType) = 0, "", " × " + BlankCheckValue(dro("Syohin_su1"), TypeS.DecimalType).ToString()), TypeS.StringType)
+                kentai = BlankCheckValue(BlankCheckValue(dro("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dro("Syohin_su1"), TypeS.Num) = 0, "", " × " + BlankCheckValue(dro("Syohin_su1"), TypeS.Num).ToString()), TypeS.Str)
                 rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 13.5, 8, 7, 0.3)
             End If
 
             '品名２
             If dro("print_flg2").ToString() = "1" Then
-                kentai = BlankCheckValue(BlankCheckValue(dro("syohin_name2"), TypeS.StringType) & IIf(BlankCheckValue(dro("Syohin_su2"), TypeS.DecimalType) = 0, "", " × " + BlankCheckValue(dro("Syohin_su2"), TypeS.DecimalType).ToString()), TypeS.StringType)
+                kentai = BlankCheckValue(BlankCheckValue(dro("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dro("Syohin_su2"), TypeS.Num) = 0, "", " × " + BlankCheckValue(dro("Syohin_su2"), TypeS.Num).ToString()), TypeS.Str)
                 rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 13.8, 8, 7, 0.3)
             End If
 
             '品名３
             If dro("print_flg3").ToString() = "1" Then
-                kentai = BlankCheckValue(BlankCheckValue(dro("syohin_name3"), TypeS.StringType) & IIf(BlankCheckValue(dro("Syohin_su3"), TypeS.DecimalType) = 0, "", " × " + BlankCheckValue(dro("Syohin_su3"), TypeS.DecimalType).ToString()), TypeS.StringType)
+                kentai = BlankCheckValue(BlankCheckValue(dro("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dro("Syohin_su3"), TypeS.Num) = 0, "", " × " + BlankCheckValue(dro("Syohin_su3"), TypeS.Num).ToString()), TypeS.Str)
                 rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 14.1, 8, 7, 0.3)
             End If
 
             '摘要
             If dro("tekiyo_print_kbn").ToString() = "1" Then
-                kentai = BlankCheckValue(dro("tekiyo"), TypeS.StringType)
+                kentai = BlankCheckValue(dro("tekiyo"), TypeS.Str)
                 rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 14.4, 8, 7, 0.3)
             End If
             '熨斗
             If dro("nosi_print_kbn").ToString() = "1" Then
-                kentai = BlankCheckValue(dro("nosi"), TypeS.StringType)
+                kentai = BlankCheckValue(dro("nosi"), TypeS.Str)
                 rprt.stringLT(kentai, CType(x, Decimal) + 0.3, y + 14.7, 8, 7, 0.3)
             End If
 
@@ -849,9 +849,9 @@ Public Class Cpt_A4_laser
 
             '受付日付
             If dro("ukedt_print_kbn").ToString() = "1" Then
-                rprt.stringCC(BlankCheckValue(dro("ukedt_yy"), TypeS.StringType).ToString().PadLeft(4, " "c).Substring(2, 2), CType(x, Decimal) + 7.0, y + 10, 0.4, 0.3, 6)
-                rprt.stringCC(BlankCheckValue(dro("ukedt_mm"), TypeS.StringType).ToString().PadLeft(2, " "c), CType(x, Decimal) + 7.6, y + 10, 0.4, 0.3, 6)
-                rprt.stringCC(BlankCheckValue(dro("ukedt_dd"), TypeS.StringType).ToString().PadLeft(2, " "c), CType(x, Decimal) + 8.2, y + 10, 0.4, 0.3, 6)
+                rprt.stringCC(BlankCheckValue(dro("ukedt_yy"), TypeS.Str).ToString().PadLeft(4, " "c).Substring(2, 2), CType(x, Decimal) + 7.0, y + 10, 0.4, 0.3, 6)
+                rprt.stringCC(BlankCheckValue(dro("ukedt_mm"), TypeS.Str).ToString().PadLeft(2, " "c), CType(x, Decimal) + 7.6, y + 10, 0.4, 0.3, 6)
+                rprt.stringCC(BlankCheckValue(dro("ukedt_dd"), TypeS.Str).ToString().PadLeft(2, " "c), CType(x, Decimal) + 8.2, y + 10, 0.4, 0.3, 6)
             End If
 
             If dro("haitatu_print_kbn").ToString() = "1" AndAlso dro("kibo_dt").ToString() <> Nothing Then
@@ -903,7 +903,7 @@ Public Class Cpt_A4_laser
             End Select
 
 
-            kentai = BlankCheckValue(dro("lcd"), TypeS.StringType)
+            kentai = BlankCheckValue(dro("lcd"), TypeS.Str)
             rprt.stringLT(kentai, CType(x, Decimal) + 0.2, y + 15.8, 7, 1, 0.3)
 
             '窓口名

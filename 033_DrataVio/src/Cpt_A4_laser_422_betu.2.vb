@@ -122,11 +122,11 @@ Partial Public Class Cpt_A4_laser_422_betu
                 End Try
 
                 '顧客
-                custno = CType(BlankCheckValue(dr("company_yubinaccount_no"), TypeS.str), String).ToString
+                custno = CType(BlankCheckValue(dr("company_yubinaccount_no"), TypeS.Str), String).ToString
 
 
                 '扱い店所所番号
-                dispbmn = CType(BlankCheckValue(dr("company_yubinaccount_no"), TypeS.str), String).ToString
+                dispbmn = CType(BlankCheckValue(dr("company_yubinaccount_no"), TypeS.Str), String).ToString
                 ' Builds the 5-1-7 account display. PadRight(13) makes both Insert calls valid for
                 ' short values, and the second insert at 7 counts the hyphen already added.
                 ' Example: "0012345678901" becomes "00123-4-5678901". The padding spaces are
@@ -141,7 +141,7 @@ Partial Public Class Cpt_A4_laser_422_betu
                 Dim machi_setti_no_st As String                             '問合せ番号
 
                 '問合せ番号
-                machi_setti_no_st = CType(BlankCheckValue(dr("toiawase"), TypeS.str), String).ToString
+                machi_setti_no_st = CType(BlankCheckValue(dr("toiawase"), TypeS.Str), String).ToString
 
                 '------------------------------------------------------------
                 'お客様管理ナンバー
@@ -172,7 +172,7 @@ Partial Public Class Cpt_A4_laser_422_betu
 
                 ' Splits the postal code after its third character: "1000001" becomes "100-0001".
                 ' Mid accepts short values, so an empty code prints just "-".
-                zip_st = Mid(BlankCheckValue(dr("todoke_zip"), TypeS.str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.str), 4)
+                zip_st = Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 4)
 
                 clist.stringLT(zip_st, pos_x + 1.91, pos_y + 1.4, 65 / 10, 10 / 10, 3 / 10)
 
@@ -182,10 +182,10 @@ Partial Public Class Cpt_A4_laser_422_betu
                 Dim todoke_add_st As String = ""
                 ' Always four lines (add1, add2, name2, name) joined by line breaks. An empty
                 ' field still leaves its blank line, so the lines below it never move up.
-                todoke_add_st = BlankCheckValue(dr("todoke_add1"), TypeS.str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("todoke_name2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("todoke_name"), TypeS.str) + " "
+                todoke_add_st = BlankCheckValue(dr("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_name2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
 
                 '敬称
-                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.str)
+                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                     ' Honorific: "002" gives 御中, "003" gives 先生, and "001", blank or any other
                     ' code gives 様.
                     Case "001"
@@ -198,15 +198,15 @@ Partial Public Class Cpt_A4_laser_422_betu
                         todoke_add_st = todoke_add_st & "様"
                 End Select
 
-                todoke_add_st = todoke_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("todoke_tel"), TypeS.str), String).ToString
+                todoke_add_st = todoke_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("todoke_tel"), TypeS.Str), String).ToString
 
-                Select Case BlankCheckValue(dr("custno_print_kbn"), TypeS.str)
+                Select Case BlankCheckValue(dr("custno_print_kbn"), TypeS.Str)
                     Case "0"
                         todoke_add_st = todoke_add_st & ""
                     Case "1"
-                        todoke_add_st = todoke_add_st & "  №" & CType(BlankCheckValue(dr("todoke_id"), TypeS.str), String).ToString
+                        todoke_add_st = todoke_add_st & "  №" & CType(BlankCheckValue(dr("todoke_id"), TypeS.Str), String).ToString
                     Case Else
-                        todoke_add_st = todoke_add_st & "  №" & CType(BlankCheckValue(dr("todoke_id"), TypeS.str), String).ToString
+                        todoke_add_st = todoke_add_st & "  №" & CType(BlankCheckValue(dr("todoke_id"), TypeS.Str), String).ToString
                 End Select
 
                 clist.stringLT(todoke_add_st, pos_x + 0.61, pos_y + 1.72, 65 / 10, 49 / 10, 1)
@@ -226,14 +226,14 @@ Partial Public Class Cpt_A4_laser_422_betu
                     Select Case dr("irai_print_kbn").ToString
                         '会社
                         Case "1"
-                            zipi_st = Mid(BlankCheckValue(dr("irai_zip"), TypeS.str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.str), 4)
+                            zipi_st = Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                         '個人
                         Case "2"
-                            zipi_st = Mid(BlankCheckValue(dr("company_zip"), TypeS.str), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.str), 4)
+                            zipi_st = Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 4)
                     End Select
                     '-----------------------------------------------------------------------------
                 Else
-                    zipi_st = Mid(BlankCheckValue(dr("irai_zip"), TypeS.str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.str), 4)
+                    zipi_st = Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                 End If
                 clist.stringLT(zipi_st, pos_x + 1.91, pos_y + 2.8, 65 / 10, 10 / 10, 3 / 10)
 
@@ -247,10 +247,10 @@ Partial Public Class Cpt_A4_laser_422_betu
                     ' sender block empty.
                     Select Case dr("irai_print_kbn").ToString
                         Case "1"
-                            irai_add_st = BlankCheckValue(dr("irai_add1"), TypeS.str).ToString + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.str).ToString _
-                                        + vbCrLf + BlankCheckValue(dr("irai_name2"), TypeS.str).ToString + vbCrLf + BlankCheckValue(dr("irai_name"), TypeS.str).ToString + " "
+                            irai_add_st = BlankCheckValue(dr("irai_add1"), TypeS.Str).ToString + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str).ToString _
+                                        + vbCrLf + BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString + vbCrLf + BlankCheckValue(dr("irai_name"), TypeS.Str).ToString + " "
 
-                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.str).ToString
+                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str).ToString
                                 Case "001"
                                     irai_add_st = irai_add_st & "様"
                                 Case "002"
@@ -261,15 +261,15 @@ Partial Public Class Cpt_A4_laser_422_betu
                                     irai_add_st = irai_add_st & "様"
                             End Select
 
-                            irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("irai_tel"), TypeS.str), String).ToString
+                            irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("irai_tel"), TypeS.Str), String).ToString
 
-                            Select Case CType(BlankCheckValue(dr("custno_print_kbn"), TypeS.str), String).ToString
+                            Select Case CType(BlankCheckValue(dr("custno_print_kbn"), TypeS.Str), String).ToString
                                 Case "0"
                                     irai_add_st = irai_add_st & ""
                                 Case "1"
-                                    irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.str), String).ToString
+                                    irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.Str), String).ToString
                                 Case Else
-                                    irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.str), String).ToString
+                                    irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.Str), String).ToString
                             End Select
 
 
@@ -277,17 +277,17 @@ Partial Public Class Cpt_A4_laser_422_betu
 
                             ' The company block has no honorific and no "№" number; daihyo_name
                             ' takes the place of the personal name.
-                            irai_add_st = BlankCheckValue(dr("company_add1"), TypeS.str) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("company_name"), TypeS.str) + vbCrLf + BlankCheckValue(dr("daihyo_name"), TypeS.str) + " "
-                            irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("company_tel"), TypeS.str), String).ToString
+                            irai_add_st = BlankCheckValue(dr("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("company_name"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("daihyo_name"), TypeS.Str) + " "
+                            irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("company_tel"), TypeS.Str), String).ToString
 
                     End Select
                     '--------------------------------------------------------------------------------
                 Else
 
-                    irai_add_st = BlankCheckValue(dr("irai_add1"), TypeS.str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("irai_name2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("irai_name"), TypeS.str) + " "
+                    irai_add_st = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_name2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
 
                     '敬称
-                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.str).ToString
+                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str).ToString
                         Case "001"
                             irai_add_st = irai_add_st & "様"
                         Case "002"
@@ -298,15 +298,15 @@ Partial Public Class Cpt_A4_laser_422_betu
                             irai_add_st = irai_add_st & "様"
                     End Select
 
-                    irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("irai_tel"), TypeS.str), String).ToString
+                    irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("irai_tel"), TypeS.Str), String).ToString
 
-                    Select Case CType(BlankCheckValue(dr("custno_print_kbn"), TypeS.str), String).ToString
+                    Select Case CType(BlankCheckValue(dr("custno_print_kbn"), TypeS.Str), String).ToString
                         Case "0"
                             irai_add_st = irai_add_st & ""
                         Case "1"
-                            irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.str), String).ToString
+                            irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.Str), String).ToString
                         Case Else
-                            irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.str), String).ToString
+                            irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.Str), String).ToString
                     End Select
 
                 End If
@@ -324,19 +324,19 @@ Partial Public Class Cpt_A4_laser_422_betu
                     ' Each item line is the name, plus " × " and the count when the count is
                     ' non-zero: "Apple" with 3 gives "Apple × 3". Items 2 and 3 always start with
                     ' a line break, so an unprinted item 1 leaves a blank first line.
-                    hinmei_str = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.int) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su1"), TypeS.int), String).ToString), TypeS.str)
+                    hinmei_str = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su1"), TypeS.Num), String).ToString), TypeS.Str)
                 End If
 
                 '品名２
 
                 If CType(dr("print_flg2").ToString, String) = "1" Then
-                    hinmei_str = hinmei_str + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.int) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su2"), TypeS.int), String).ToString), TypeS.str)
+                    hinmei_str = hinmei_str + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su2"), TypeS.Num), String).ToString), TypeS.Str)
                 End If
 
                 '品名３
 
                 If CType(dr("print_flg3").ToString, String) = "1" Then
-                    hinmei_str = hinmei_str + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.int) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su3"), TypeS.int), String).ToString), TypeS.str)
+                    hinmei_str = hinmei_str + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su3"), TypeS.Num), String).ToString), TypeS.Str)
                 End If
 
                 clist.stringLT(hinmei_str, pos_x + 1.61, pos_y + 4.2, 65 / 10, 65 / 10, 6 / 10)
@@ -404,23 +404,23 @@ Partial Public Class Cpt_A4_laser_422_betu
 
 
                 If CType(dr("tekiyo_print_kbn").ToString, String) = "1" Then
-                    desc_str = desc_str + BlankCheckValue(dr("tekiyo"), TypeS.str)
+                    desc_str = desc_str + BlankCheckValue(dr("tekiyo"), TypeS.Str)
                 End If
 
                 ' The noshi text always starts a new line, even when nothing comes before it.
                 If CType(dr("nosi_print_kbn").ToString, String) = "1" Then
-                    desc_str = desc_str + vbCrLf + BlankCheckValue(dr("nosi"), TypeS.str)
+                    desc_str = desc_str + vbCrLf + BlankCheckValue(dr("nosi"), TypeS.Str)
                 End If
 
-                If CType(BlankCheckValue(dr("ukeno_print_kbn"), TypeS.str), String).ToString = "1" Then
+                If CType(BlankCheckValue(dr("ukeno_print_kbn"), TypeS.Str), String).ToString = "1" Then
                     ' Reception number as Denno-sort_no, on its own line.
                     desc_str = desc_str & vbCrLf & "受付番号:" & dr("Denno").ToString & "-" & dr("sort_no").ToString
                 End If
 
                 clist.stringLT(desc_str, pos_x + 1.61, pos_y + 5.3, 65 / 10, 65 / 10, 7 / 10)
 
-                If CType(BlankCheckValue(dr("haso_print_kbn"), TypeS.str), String).ToString = "1" Then
-                    clist.stringLT("発送元：" & CType(BlankCheckValue(dr("company_name"), TypeS.str), String).ToString, pos_x + 0.6, pos_y + 6.0, 7, 65 / 10, 3 / 10)
+                If CType(BlankCheckValue(dr("haso_print_kbn"), TypeS.Str), String).ToString = "1" Then
+                    clist.stringLT("発送元：" & CType(BlankCheckValue(dr("company_name"), TypeS.Str), String).ToString, pos_x + 0.6, pos_y + 6.0, 7, 65 / 10, 3 / 10)
                 End If
 
                 '代引き金額
@@ -494,11 +494,11 @@ Partial Public Class Cpt_A4_laser_422_betu
                         ' call is not inside a Try like the printed amount. The three QR codes on
                         ' the sheet are built from the same arguments, so they carry the same
                         ' value.
-                        bar_qr.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.str), dispbmn_st1, custno_st, False, True, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
+                        bar_qr.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, False, True, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
                     Case "2"
-                        bar_qr.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.str), dispbmn_st1, custno_st, True, False, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
+                        bar_qr.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, True, False, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
                     Case Else
-                        bar_qr.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.str), dispbmn_st1, custno_st, False, False, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
+                        bar_qr.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, False, False, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
                 End Select
 
                 Dim metafile As Image
@@ -559,7 +559,7 @@ Partial Public Class Cpt_A4_laser_422_betu
 
                 'お届け先郵便番号
 
-                zip_st = Mid(BlankCheckValue(dr("todoke_zip"), TypeS.str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.str), 4)
+                zip_st = Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 4)
 
                 clist.stringLT(zip_st, pos_x + 1.91 + 7.2, pos_y + 1.4, 65 / 10, 10 / 10, 3 / 10)
 
@@ -567,10 +567,10 @@ Partial Public Class Cpt_A4_laser_422_betu
                 'お届け先名前
                 '先頭スペースで１行空ける
                 todoke_add_st = ""
-                todoke_add_st = BlankCheckValue(dr("todoke_add1"), TypeS.str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("todoke_name2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("todoke_name"), TypeS.str) + " "
+                todoke_add_st = BlankCheckValue(dr("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_name2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
 
                 '敬称
-                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.str)
+                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         todoke_add_st = todoke_add_st & "様"
                     Case "002"
@@ -581,15 +581,15 @@ Partial Public Class Cpt_A4_laser_422_betu
                         todoke_add_st = todoke_add_st & "様"
                 End Select
 
-                todoke_add_st = todoke_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("todoke_tel"), TypeS.str), String).ToString
+                todoke_add_st = todoke_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("todoke_tel"), TypeS.Str), String).ToString
 
-                Select Case BlankCheckValue(dr("custno_print_kbn"), TypeS.str)
+                Select Case BlankCheckValue(dr("custno_print_kbn"), TypeS.Str)
                     Case "0"
                         todoke_add_st = todoke_add_st & ""
                     Case "1"
-                        todoke_add_st = todoke_add_st & "  №" & CType(BlankCheckValue(dr("todoke_id"), TypeS.str), String).ToString
+                        todoke_add_st = todoke_add_st & "  №" & CType(BlankCheckValue(dr("todoke_id"), TypeS.Str), String).ToString
                     Case Else
-                        todoke_add_st = todoke_add_st & "  №" & CType(BlankCheckValue(dr("todoke_id"), TypeS.str), String).ToString
+                        todoke_add_st = todoke_add_st & "  №" & CType(BlankCheckValue(dr("todoke_id"), TypeS.Str), String).ToString
                 End Select
 
                 clist.stringLT(todoke_add_st, pos_x + 0.61 + 7.2, pos_y + 1.72, 65 / 10, 45 / 10, 1)
@@ -606,14 +606,14 @@ Partial Public Class Cpt_A4_laser_422_betu
                     Select Case dr("irai_print_kbn").ToString
                         '会社
                         Case "1"
-                            zipi_st = Mid(BlankCheckValue(dr("irai_zip"), TypeS.str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.str), 4)
+                            zipi_st = Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                         '個人
                         Case "2"
-                            zipi_st = Mid(BlankCheckValue(dr("company_zip"), TypeS.str), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.str), 4)
+                            zipi_st = Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 4)
                     End Select
                     '-----------------------------------------------------------------------------
                 Else
-                    zipi_st = Mid(BlankCheckValue(dr("irai_zip"), TypeS.str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.str), 4)
+                    zipi_st = Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                 End If
                 clist.stringLT(zipi_st, pos_x + 1.91 + 7.2, pos_y + 2.8, 65 / 10, 10 / 10, 3 / 10)
 
@@ -626,10 +626,10 @@ Partial Public Class Cpt_A4_laser_422_betu
                 If dr("irai_id").ToString = dr("todoke_id").ToString Then
                     Select Case dr("irai_print_kbn").ToString
                         Case "1"
-                            irai_add_st = BlankCheckValue(dr("irai_add1"), TypeS.str).ToString + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.str).ToString _
-                                        + vbCrLf + BlankCheckValue(dr("irai_name2"), TypeS.str).ToString + vbCrLf + BlankCheckValue(dr("irai_name"), TypeS.str).ToString + " "
+                            irai_add_st = BlankCheckValue(dr("irai_add1"), TypeS.Str).ToString + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str).ToString _
+                                        + vbCrLf + BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString + vbCrLf + BlankCheckValue(dr("irai_name"), TypeS.Str).ToString + " "
 
-                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.str).ToString
+                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str).ToString
                                 Case "001"
                                     irai_add_st = irai_add_st & "様"
                                 Case "002"
@@ -640,31 +640,31 @@ Partial Public Class Cpt_A4_laser_422_betu
                                     irai_add_st = irai_add_st & "様"
                             End Select
 
-                            irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("irai_tel"), TypeS.str), String).ToString
+                            irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("irai_tel"), TypeS.Str), String).ToString
 
-                            Select Case CType(BlankCheckValue(dr("custno_print_kbn"), TypeS.str), String).ToString
+                            Select Case CType(BlankCheckValue(dr("custno_print_kbn"), TypeS.Str), String).ToString
                                 Case "0"
                                     irai_add_st = irai_add_st & ""
                                 Case "1"
-                                    irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.str), String).ToString
+                                    irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.Str), String).ToString
                                 Case Else
-                                    irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.str), String).ToString
+                                    irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.Str), String).ToString
                             End Select
 
 
                         Case "2"
 
-                            irai_add_st = BlankCheckValue(dr("company_add1"), TypeS.str) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("company_name"), TypeS.str) + vbCrLf + BlankCheckValue(dr("daihyo_name"), TypeS.str) + " "
-                            irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("company_tel"), TypeS.str), String).ToString
+                            irai_add_st = BlankCheckValue(dr("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("company_name"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("daihyo_name"), TypeS.Str) + " "
+                            irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("company_tel"), TypeS.Str), String).ToString
 
                     End Select
                     '--------------------------------------------------------------------------------
                 Else
 
-                    irai_add_st = BlankCheckValue(dr("irai_add1"), TypeS.str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("irai_name2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("irai_name"), TypeS.str) + " "
+                    irai_add_st = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_name2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
 
                     '敬称
-                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.str).ToString
+                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str).ToString
                         Case "001"
                             irai_add_st = irai_add_st & "様"
                         Case "002"
@@ -675,15 +675,15 @@ Partial Public Class Cpt_A4_laser_422_betu
                             irai_add_st = irai_add_st & "様"
                     End Select
 
-                    irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("irai_tel"), TypeS.str), String).ToString
+                    irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("irai_tel"), TypeS.Str), String).ToString
 
-                    Select Case CType(BlankCheckValue(dr("custno_print_kbn"), TypeS.str), String).ToString
+                    Select Case CType(BlankCheckValue(dr("custno_print_kbn"), TypeS.Str), String).ToString
                         Case "0"
                             irai_add_st = irai_add_st & ""
                         Case "1"
-                            irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.str), String).ToString
+                            irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.Str), String).ToString
                         Case Else
-                            irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.str), String).ToString
+                            irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.Str), String).ToString
                     End Select
 
                 End If
@@ -698,18 +698,18 @@ Partial Public Class Cpt_A4_laser_422_betu
                 '品名１
 
                 If CType(dr("print_flg1").ToString, String) = "1" Then
-                    hinmei_str = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.int) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su1"), TypeS.int), String).ToString), TypeS.str)
+                    hinmei_str = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su1"), TypeS.Num), String).ToString), TypeS.Str)
                 End If
                 '品名２
 
                 If CType(dr("print_flg2").ToString, String) = "1" Then
-                    hinmei_str = hinmei_str + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.int) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su2"), TypeS.int), String).ToString), TypeS.str)
+                    hinmei_str = hinmei_str + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su2"), TypeS.Num), String).ToString), TypeS.Str)
                 End If
 
                 '品名３
 
                 If CType(dr("print_flg3").ToString, String) = "1" Then
-                    hinmei_str = hinmei_str + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.int) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su3"), TypeS.int), String).ToString), TypeS.str)
+                    hinmei_str = hinmei_str + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su3"), TypeS.Num), String).ToString), TypeS.Str)
                 End If
 
                 clist.stringLT(hinmei_str, pos_x + 1.61 + 7.1, pos_y + 4.2, 65 / 10, 65 / 10, 6 / 10)
@@ -766,33 +766,33 @@ Partial Public Class Cpt_A4_laser_422_betu
                 End Select
 
                 If CType(dr("tekiyo_print_kbn").ToString, String) = "1" Then
-                    desc_str = desc_str + BlankCheckValue(dr("tekiyo"), TypeS.str)
+                    desc_str = desc_str + BlankCheckValue(dr("tekiyo"), TypeS.Str)
                 End If
 
                 If CType(dr("nosi_print_kbn").ToString, String) = "1" Then
-                    desc_str = desc_str + vbCrLf + BlankCheckValue(dr("nosi"), TypeS.str)
+                    desc_str = desc_str + vbCrLf + BlankCheckValue(dr("nosi"), TypeS.Str)
                 End If
 
-                If CType(BlankCheckValue(dr("ukeno_print_kbn"), TypeS.str), String).ToString = "1" Then
+                If CType(BlankCheckValue(dr("ukeno_print_kbn"), TypeS.Str), String).ToString = "1" Then
                     desc_str = desc_str & vbCrLf & "受付番号:" & dr("Denno").ToString & "-" & dr("sort_no").ToString
                 End If
 
                 clist.stringLT(desc_str, pos_x + 1.61 + 7.2, pos_y + 5.3, 65 / 10, 65 / 10, 7 / 10)
 
-                If CType(BlankCheckValue(dr("haso_print_kbn"), TypeS.str), String).ToString = "1" Then
-                    clist.stringLT("発送元：" & CType(BlankCheckValue(dr("company_name"), TypeS.str), String).ToString, pos_x + 0.6 + 7.2, pos_y + 6.0, 7, 65 / 10, 3 / 10)
+                If CType(BlankCheckValue(dr("haso_print_kbn"), TypeS.Str), String).ToString = "1" Then
+                    clist.stringLT("発送元：" & CType(BlankCheckValue(dr("company_name"), TypeS.Str), String).ToString, pos_x + 0.6 + 7.2, pos_y + 6.0, 7, 65 / 10, 3 / 10)
                 End If
                 '料金
 
-                If CType(BlankCheckValue(dr("soryo_print_kbn"), TypeS.str), String).ToString = "1" Then
+                If CType(BlankCheckValue(dr("soryo_print_kbn"), TypeS.Str), String).ToString = "1" Then
                     Dim str_soryo As String = ""
 
                     ' A soryo of "" or "0" prints nothing. Any other value prints as stored,
                     ' without thousands separators.
-                    If CType(BlankCheckValue(dr("soryo"), TypeS.str), String).ToString = "" Or CType(BlankCheckValue(dr("soryo"), TypeS.str), String).ToString = "0" Then
+                    If CType(BlankCheckValue(dr("soryo"), TypeS.Str), String).ToString = "" Or CType(BlankCheckValue(dr("soryo"), TypeS.Str), String).ToString = "0" Then
                         str_soryo = ""
                     Else
-                        str_soryo = CType(BlankCheckValue(dr("soryo"), TypeS.str), String).ToString
+                        str_soryo = CType(BlankCheckValue(dr("soryo"), TypeS.Str), String).ToString
                     End If
 
                     clist.stringRC(str_soryo, pos_x + 7.7, pos_y + 6.4, 12 / 10, 71 / 100, 7)
@@ -823,11 +823,11 @@ Partial Public Class Cpt_A4_laser_422_betu
                 cool_kbn = CType(dr("cool_kbn").ToString, String)
                 Select Case cool_kbn
                     Case "1"
-                        bar2.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.str), dispbmn_st1, custno_st, False, True, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
+                        bar2.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, False, True, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
                     Case "2"
-                        bar2.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.str), dispbmn_st1, custno_st, True, False, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
+                        bar2.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, True, False, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
                     Case Else
-                        bar2.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.str), dispbmn_st1, custno_st, False, False, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
+                        bar2.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, False, False, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
                 End Select
 
                 Dim metafile2 As Image
@@ -878,7 +878,7 @@ Partial Public Class Cpt_A4_laser_422_betu
 
                 'お届け先郵便番号
 
-                zip_st = Mid(BlankCheckValue(dr("todoke_zip"), TypeS.str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.str), 4)
+                zip_st = Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 4)
 
                 clist.stringLT(zip_st, pos_x + 1.91 + 13.9, pos_y + 1.4, 65 / 10, 10 / 10, 3 / 10)
 
@@ -886,10 +886,10 @@ Partial Public Class Cpt_A4_laser_422_betu
                 'お届け先名前
                 '先頭スペースで１行空ける
                 todoke_add_st = ""
-                todoke_add_st = BlankCheckValue(dr("todoke_add1"), TypeS.str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("todoke_name2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("todoke_name"), TypeS.str) + " "
+                todoke_add_st = BlankCheckValue(dr("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_name2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
 
                 '敬称
-                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.str)
+                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         todoke_add_st = todoke_add_st & "様"
                     Case "002"
@@ -900,15 +900,15 @@ Partial Public Class Cpt_A4_laser_422_betu
                         todoke_add_st = todoke_add_st & "様"
                 End Select
 
-                todoke_add_st = todoke_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("todoke_tel"), TypeS.str), String).ToString
+                todoke_add_st = todoke_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("todoke_tel"), TypeS.Str), String).ToString
 
-                Select Case BlankCheckValue(dr("custno_print_kbn"), TypeS.str)
+                Select Case BlankCheckValue(dr("custno_print_kbn"), TypeS.Str)
                     Case "0"
                         todoke_add_st = todoke_add_st & ""
                     Case "1"
-                        todoke_add_st = todoke_add_st & "  №" & CType(BlankCheckValue(dr("todoke_id"), TypeS.str), String).ToString
+                        todoke_add_st = todoke_add_st & "  №" & CType(BlankCheckValue(dr("todoke_id"), TypeS.Str), String).ToString
                     Case Else
-                        todoke_add_st = todoke_add_st & "  №" & CType(BlankCheckValue(dr("todoke_id"), TypeS.str), String).ToString
+                        todoke_add_st = todoke_add_st & "  №" & CType(BlankCheckValue(dr("todoke_id"), TypeS.Str), String).ToString
                 End Select
 
                 clist.stringLT(todoke_add_st, pos_x + 0.61 + 13.9, pos_y + 1.72, 65 / 10, 59 / 10, 1)
@@ -926,14 +926,14 @@ Partial Public Class Cpt_A4_laser_422_betu
                     Select Case dr("irai_print_kbn").ToString
                         '会社
                         Case "1"
-                            zipi_st = Mid(BlankCheckValue(dr("irai_zip"), TypeS.str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.str), 4)
+                            zipi_st = Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                         '個人
                         Case "2"
-                            zipi_st = Mid(BlankCheckValue(dr("company_zip"), TypeS.str), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.str), 4)
+                            zipi_st = Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 4)
                     End Select
                     '-----------------------------------------------------------------------------
                 Else
-                    zipi_st = Mid(BlankCheckValue(dr("irai_zip"), TypeS.str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.str), 4)
+                    zipi_st = Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                 End If
                 clist.stringLT(zipi_st, pos_x + 1.91 + 13.9, pos_y + 2.8, 65 / 10, 10 / 10, 3 / 10)
 
@@ -945,10 +945,10 @@ Partial Public Class Cpt_A4_laser_422_betu
                 If dr("irai_id").ToString = dr("todoke_id").ToString Then
                     Select Case dr("irai_print_kbn").ToString
                         Case "1"
-                            irai_add_st = BlankCheckValue(dr("irai_add1"), TypeS.str).ToString + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.str).ToString _
-                                        + vbCrLf + BlankCheckValue(dr("irai_name2"), TypeS.str).ToString + vbCrLf + BlankCheckValue(dr("irai_name"), TypeS.str).ToString + " "
+                            irai_add_st = BlankCheckValue(dr("irai_add1"), TypeS.Str).ToString + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str).ToString _
+                                        + vbCrLf + BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString + vbCrLf + BlankCheckValue(dr("irai_name"), TypeS.Str).ToString + " "
 
-                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.str).ToString
+                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str).ToString
                                 Case "001"
                                     irai_add_st = irai_add_st & "様"
                                 Case "002"
@@ -959,31 +959,31 @@ Partial Public Class Cpt_A4_laser_422_betu
                                     irai_add_st = irai_add_st & "様"
                             End Select
 
-                            irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("irai_tel"), TypeS.str), String).ToString
+                            irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("irai_tel"), TypeS.Str), String).ToString
 
-                            Select Case CType(BlankCheckValue(dr("custno_print_kbn"), TypeS.str), String).ToString
+                            Select Case CType(BlankCheckValue(dr("custno_print_kbn"), TypeS.Str), String).ToString
                                 Case "0"
                                     irai_add_st = irai_add_st & ""
                                 Case "1"
-                                    irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.str), String).ToString
+                                    irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.Str), String).ToString
                                 Case Else
-                                    irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.str), String).ToString
+                                    irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.Str), String).ToString
                             End Select
 
 
                         Case "2"
 
-                            irai_add_st = BlankCheckValue(dr("company_add1"), TypeS.str) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("company_name"), TypeS.str) + vbCrLf + BlankCheckValue(dr("daihyo_name"), TypeS.str) + " "
-                            irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("company_tel"), TypeS.str), String).ToString
+                            irai_add_st = BlankCheckValue(dr("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("company_name"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("daihyo_name"), TypeS.Str) + " "
+                            irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("company_tel"), TypeS.Str), String).ToString
 
                     End Select
                     '--------------------------------------------------------------------------------
                 Else
 
-                    irai_add_st = BlankCheckValue(dr("irai_add1"), TypeS.str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("irai_name2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("irai_name"), TypeS.str) + " "
+                    irai_add_st = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_name2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
 
                     '敬称
-                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.str).ToString
+                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str).ToString
                         Case "001"
                             irai_add_st = irai_add_st & "様"
                         Case "002"
@@ -994,15 +994,15 @@ Partial Public Class Cpt_A4_laser_422_betu
                             irai_add_st = irai_add_st & "様"
                     End Select
 
-                    irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("irai_tel"), TypeS.str), String).ToString
+                    irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("irai_tel"), TypeS.Str), String).ToString
 
-                    Select Case CType(BlankCheckValue(dr("custno_print_kbn"), TypeS.str), String).ToString
+                    Select Case CType(BlankCheckValue(dr("custno_print_kbn"), TypeS.Str), String).ToString
                         Case "0"
                             irai_add_st = irai_add_st & ""
                         Case "1"
-                            irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.str), String).ToString
+                            irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.Str), String).ToString
                         Case Else
-                            irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.str), String).ToString
+                            irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.Str), String).ToString
                     End Select
 
                 End If
@@ -1016,18 +1016,18 @@ Partial Public Class Cpt_A4_laser_422_betu
                 '品名１
 
                 If CType(dr("print_flg1").ToString, String) = "1" Then
-                    hinmei_str = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.int) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su1"), TypeS.int), String).ToString), TypeS.str)
+                    hinmei_str = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su1"), TypeS.Num), String).ToString), TypeS.Str)
                 End If
                 '品名２
 
                 If CType(dr("print_flg2").ToString, String) = "1" Then
-                    hinmei_str = hinmei_str + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.int) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su2"), TypeS.int), String).ToString), TypeS.str)
+                    hinmei_str = hinmei_str + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su2"), TypeS.Num), String).ToString), TypeS.Str)
                 End If
 
                 '品名３
 
                 If CType(dr("print_flg3").ToString, String) = "1" Then
-                    hinmei_str = hinmei_str + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.int) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su3"), TypeS.int), String).ToString), TypeS.str)
+                    hinmei_str = hinmei_str + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su3"), TypeS.Num), String).ToString), TypeS.Str)
                 End If
 
                 clist.stringLT(hinmei_str, pos_x + 1.61 + 13.9, pos_y + 4.2, 65 / 10, 65 / 10, 6 / 10)
@@ -1085,34 +1085,34 @@ Partial Public Class Cpt_A4_laser_422_betu
                 End Select
 
                 If CType(dr("tekiyo_print_kbn").ToString, String) = "1" Then
-                    desc_str = desc_str + BlankCheckValue(dr("tekiyo"), TypeS.str)
+                    desc_str = desc_str + BlankCheckValue(dr("tekiyo"), TypeS.Str)
                 End If
 
                 If CType(dr("nosi_print_kbn").ToString, String) = "1" Then
-                    desc_str = desc_str + vbCrLf + BlankCheckValue(dr("nosi"), TypeS.str)
+                    desc_str = desc_str + vbCrLf + BlankCheckValue(dr("nosi"), TypeS.Str)
                 End If
 
-                If CType(BlankCheckValue(dr("ukeno_print_kbn"), TypeS.str), String).ToString = "1" Then
+                If CType(BlankCheckValue(dr("ukeno_print_kbn"), TypeS.Str), String).ToString = "1" Then
                     desc_str = desc_str & vbCrLf & "受付番号:" & dr("Denno").ToString & "-" & dr("sort_no").ToString
                 End If
 
 
                 clist.stringLT(desc_str, pos_x + 1.61 + 13.9, pos_y + 5.3, 65 / 10, 65 / 10, 1)
 
-                If CType(BlankCheckValue(dr("haso_print_kbn"), TypeS.str), String).ToString = "1" Then
+                If CType(BlankCheckValue(dr("haso_print_kbn"), TypeS.Str), String).ToString = "1" Then
                     ' In this area and in area 4, the sender line adds daihyo_name and company_tel
                     ' on two more lines.
-                    clist.stringLT("発送元：" & CType(BlankCheckValue(dr("company_name"), TypeS.str), String).ToString & vbCrLf & CType(BlankCheckValue(dr("daihyo_name"), TypeS.str), String).ToString & vbCrLf & "Tel " & CType(BlankCheckValue(dr("company_tel"), TypeS.str), String).ToString, pos_x + 0.6 + 13.9, pos_y + 6.3, 9, 65 / 10, 7 / 10)
+                    clist.stringLT("発送元：" & CType(BlankCheckValue(dr("company_name"), TypeS.Str), String).ToString & vbCrLf & CType(BlankCheckValue(dr("daihyo_name"), TypeS.Str), String).ToString & vbCrLf & "Tel " & CType(BlankCheckValue(dr("company_tel"), TypeS.Str), String).ToString, pos_x + 0.6 + 13.9, pos_y + 6.3, 9, 65 / 10, 7 / 10)
                 End If
 
                 '料金
-                If CType(BlankCheckValue(dr("soryo_print_kbn"), TypeS.str), String).ToString = "1" Then
+                If CType(BlankCheckValue(dr("soryo_print_kbn"), TypeS.Str), String).ToString = "1" Then
                     Dim str_soryo As String = ""
 
-                    If CType(BlankCheckValue(dr("soryo"), TypeS.str), String).ToString = "" Or CType(BlankCheckValue(dr("soryo"), TypeS.str), String).ToString = "0" Then
+                    If CType(BlankCheckValue(dr("soryo"), TypeS.Str), String).ToString = "" Or CType(BlankCheckValue(dr("soryo"), TypeS.Str), String).ToString = "0" Then
                         str_soryo = ""
                     Else
-                        str_soryo = CType(BlankCheckValue(dr("soryo"), TypeS.str), String).ToString
+                        str_soryo = CType(BlankCheckValue(dr("soryo"), TypeS.Str), String).ToString
                     End If
 
                     clist.stringRC(str_soryo, pos_x + 14.5, pos_y + 7.5, 12 / 10, 71 / 100, 7)
@@ -1142,10 +1142,10 @@ Partial Public Class Cpt_A4_laser_422_betu
 
                 'お届け先名前
                 todoke_add_st = ""
-                todoke_add_st = BlankCheckValue(dr("todoke_name"), TypeS.str) + " "
+                todoke_add_st = BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
 
                 '敬称
-                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.str)
+                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         todoke_add_st = todoke_add_st & "様"
                     Case "002"
@@ -1168,9 +1168,9 @@ Partial Public Class Cpt_A4_laser_422_betu
                 If dr("irai_id").ToString = dr("todoke_id").ToString Then
                     Select Case dr("irai_print_kbn").ToString
                         Case "1"
-                            irai_add_st = BlankCheckValue(dr("irai_name"), TypeS.str).ToString + " "
+                            irai_add_st = BlankCheckValue(dr("irai_name"), TypeS.Str).ToString + " "
 
-                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.str).ToString
+                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str).ToString
                                 Case "001"
                                     irai_add_st = irai_add_st & "様"
                                 Case "002"
@@ -1185,16 +1185,16 @@ Partial Public Class Cpt_A4_laser_422_betu
 
                             ' With matching ids and irai_print_kbn "2", the slip shows daihyo_name
                             ' with no honorific. Any other value leaves it blank.
-                            irai_add_st = BlankCheckValue(dr("daihyo_name"), TypeS.str) + " "
+                            irai_add_st = BlankCheckValue(dr("daihyo_name"), TypeS.Str) + " "
 
                     End Select
                     '--------------------------------------------------------------------------------
                 Else
 
-                    irai_add_st = BlankCheckValue(dr("irai_name"), TypeS.str) + " "
+                    irai_add_st = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
 
                     '敬称
-                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.str).ToString
+                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str).ToString
                         Case "001"
                             irai_add_st = irai_add_st & "様"
                         Case "002"
@@ -1211,7 +1211,7 @@ Partial Public Class Cpt_A4_laser_422_betu
 
                 '受付番号
                 desc_str = ""
-                If CType(BlankCheckValue(dr("ukeno_print_kbn"), TypeS.str), String).ToString = "1" Then
+                If CType(BlankCheckValue(dr("ukeno_print_kbn"), TypeS.Str), String).ToString = "1" Then
                     ' Printed on its own here, without the leading line break that the label areas
                     ' add.
                     desc_str = "受付番号:" & dr("Denno").ToString & "-" & dr("sort_no").ToString
@@ -1256,14 +1256,14 @@ Partial Public Class Cpt_A4_laser_422_betu
                     custno_arr(int_i) = ""
                 Next
 
-                int_len = Len(CType(BlankCheckValue(dr("daibiki_amount"), TypeS.str), String).ToString)
+                int_len = Len(CType(BlankCheckValue(dr("daibiki_amount"), TypeS.Str), String).ToString)
                 ' Fills the amount cells from the right. daibiki_arr(1) is the units digit,
                 ' daibiki_arr(7) is the seventh digit from the right, and index 0 is never used.
                 ' Example: "12345" gives (1) "5", (2) "4", (3) "3", (4) "2", (5) "1", with (6) and
                 ' (7) empty. The source is the raw text of daibiki_amount, with no separators.
                 ' More than 7 characters runs past the array and throws.
                 For int_i = 0 To int_len - 1
-                    daibiki_arr(int_i + 1) = Mid(CType(BlankCheckValue(dr("daibiki_amount"), TypeS.str), String).ToString, int_len - int_i, 1)
+                    daibiki_arr(int_i + 1) = Mid(CType(BlankCheckValue(dr("daibiki_amount"), TypeS.Str), String).ToString, int_len - int_i, 1)
                 Next
 
                 ' Splits the account number into single characters from the right. custno_arr(0)
@@ -1294,17 +1294,17 @@ Partial Public Class Cpt_A4_laser_422_betu
                 clist.stringLT(custno_arr(0), pos_x + 9.8, pos_y + 11.3, 11, 0, 0)
 
                 '口座名義
-                clist.stringLT(CType(BlankCheckValue(dr("company_yubinaccount_name"), TypeS.str), String).ToString, pos_x + 3.7, pos_y + 12.1, 12, 63 / 10, 1)
+                clist.stringLT(CType(BlankCheckValue(dr("company_yubinaccount_name"), TypeS.Str), String).ToString, pos_x + 3.7, pos_y + 12.1, 12, 63 / 10, 1)
 
                 clist.setbrushColor(Brushes.DarkGray)
                 clist.wakufillText("お届け先", Brushes.White, pos_x + 3.7, pos_y + 13, 12 / 10, 3 / 10, 7)
 
                 'お届け先名前
                 todoke_add_st = ""
-                todoke_add_st = BlankCheckValue(dr("todoke_name"), TypeS.str) + " "
+                todoke_add_st = BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
 
                 '敬称
-                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.str)
+                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         todoke_add_st = todoke_add_st & "様"
                     Case "002"
@@ -1319,7 +1319,7 @@ Partial Public Class Cpt_A4_laser_422_betu
 
                 '受付番号
                 desc_str = ""
-                If CType(BlankCheckValue(dr("ukeno_print_kbn"), TypeS.str), String).ToString = "1" Then
+                If CType(BlankCheckValue(dr("ukeno_print_kbn"), TypeS.Str), String).ToString = "1" Then
                     desc_str = "受付番号:" & dr("Denno").ToString & "-" & dr("sort_no").ToString
                 End If
 
@@ -1370,7 +1370,7 @@ Partial Public Class Cpt_A4_laser_422_betu
                 clist.stringLT(custno_arr(0), pos_x + 19.9, pos_y + 12.4, 11, 0, 0)
 
                 '口座名義
-                clist.stringLT(CType(BlankCheckValue(dr("company_yubinaccount_name"), TypeS.str), String).ToString, pos_x + 16.5, pos_y + 13.1, 10, 38 / 10, 1)
+                clist.stringLT(CType(BlankCheckValue(dr("company_yubinaccount_name"), TypeS.Str), String).ToString, pos_x + 16.5, pos_y + 13.1, 10, 38 / 10, 1)
 
                 '金額
                 clist.stringLT(daibiki_arr(1), pos_x + 19.9, pos_y + 14.5, 11, 0, 0)
@@ -1403,7 +1403,7 @@ Partial Public Class Cpt_A4_laser_422_betu
 
                 'お届け先郵便番号
                 zip_st = ""
-                zip_st = Mid(BlankCheckValue(dr("todoke_zip"), TypeS.str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.str), 4)
+                zip_st = Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 4)
 
                 clist.stringLT(zip_st, pos_x + 2.01, pos_y + 21.7, 65 / 10, 10 / 10, 3 / 10)
 
@@ -1411,10 +1411,10 @@ Partial Public Class Cpt_A4_laser_422_betu
                 'お届け先名前
                 '先頭スペースで１行空ける
                 todoke_add_st = ""
-                todoke_add_st = BlankCheckValue(dr("todoke_add1"), TypeS.str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("todoke_name2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("todoke_name"), TypeS.str) + " "
+                todoke_add_st = BlankCheckValue(dr("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_name2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
 
                 '敬称
-                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.str)
+                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         todoke_add_st = todoke_add_st & "様"
                     Case "002"
@@ -1425,15 +1425,15 @@ Partial Public Class Cpt_A4_laser_422_betu
                         todoke_add_st = todoke_add_st & "様"
                 End Select
 
-                todoke_add_st = todoke_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("todoke_tel"), TypeS.str), String).ToString
+                todoke_add_st = todoke_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("todoke_tel"), TypeS.Str), String).ToString
 
-                Select Case BlankCheckValue(dr("custno_print_kbn"), TypeS.str)
+                Select Case BlankCheckValue(dr("custno_print_kbn"), TypeS.Str)
                     Case "0"
                         todoke_add_st = todoke_add_st & ""
                     Case "1"
-                        todoke_add_st = todoke_add_st & "  №" & CType(BlankCheckValue(dr("todoke_id"), TypeS.str), String).ToString
+                        todoke_add_st = todoke_add_st & "  №" & CType(BlankCheckValue(dr("todoke_id"), TypeS.Str), String).ToString
                     Case Else
-                        todoke_add_st = todoke_add_st & "  №" & CType(BlankCheckValue(dr("todoke_id"), TypeS.str), String).ToString
+                        todoke_add_st = todoke_add_st & "  №" & CType(BlankCheckValue(dr("todoke_id"), TypeS.Str), String).ToString
                 End Select
 
                 clist.stringLT(todoke_add_st, pos_x + 0.71, pos_y + 22.02, 65 / 10, 55 / 10, 1)
@@ -1449,14 +1449,14 @@ Partial Public Class Cpt_A4_laser_422_betu
                     Select Case dr("irai_print_kbn").ToString
                         '会社
                         Case "1"
-                            zipi_st = Mid(BlankCheckValue(dr("irai_zip"), TypeS.str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.str), 4)
+                            zipi_st = Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                         '個人
                         Case "2"
-                            zipi_st = Mid(BlankCheckValue(dr("company_zip"), TypeS.str), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.str), 4)
+                            zipi_st = Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 4)
                     End Select
                     '-----------------------------------------------------------------------------
                 Else
-                    zipi_st = Mid(BlankCheckValue(dr("irai_zip"), TypeS.str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.str), 4)
+                    zipi_st = Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                 End If
                 clist.stringLT(zipi_st, pos_x + 2.01, pos_y + 23.1, 65 / 10, 10 / 10, 3 / 10)
 
@@ -1468,10 +1468,10 @@ Partial Public Class Cpt_A4_laser_422_betu
                 If dr("irai_id").ToString = dr("todoke_id").ToString Then
                     Select Case dr("irai_print_kbn").ToString
                         Case "1"
-                            irai_add_st = BlankCheckValue(dr("irai_add1"), TypeS.str).ToString + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.str).ToString _
-                                        + vbCrLf + BlankCheckValue(dr("irai_name2"), TypeS.str).ToString + vbCrLf + BlankCheckValue(dr("irai_name"), TypeS.str).ToString + " "
+                            irai_add_st = BlankCheckValue(dr("irai_add1"), TypeS.Str).ToString + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str).ToString _
+                                        + vbCrLf + BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString + vbCrLf + BlankCheckValue(dr("irai_name"), TypeS.Str).ToString + " "
 
-                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.str).ToString
+                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str).ToString
                                 Case "001"
                                     irai_add_st = irai_add_st & "様"
                                 Case "002"
@@ -1482,31 +1482,31 @@ Partial Public Class Cpt_A4_laser_422_betu
                                     irai_add_st = irai_add_st & "様"
                             End Select
 
-                            irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("irai_tel"), TypeS.str), String).ToString
+                            irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("irai_tel"), TypeS.Str), String).ToString
 
-                            Select Case CType(BlankCheckValue(dr("custno_print_kbn"), TypeS.str), String).ToString
+                            Select Case CType(BlankCheckValue(dr("custno_print_kbn"), TypeS.Str), String).ToString
                                 Case "0"
                                     irai_add_st = irai_add_st & ""
                                 Case "1"
-                                    irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.str), String).ToString
+                                    irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.Str), String).ToString
                                 Case Else
-                                    irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.str), String).ToString
+                                    irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.Str), String).ToString
                             End Select
 
 
                         Case "2"
 
-                            irai_add_st = BlankCheckValue(dr("company_add1"), TypeS.str) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("company_name"), TypeS.str) + vbCrLf + BlankCheckValue(dr("daihyo_name"), TypeS.str) + " "
-                            irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("company_tel"), TypeS.str), String).ToString
+                            irai_add_st = BlankCheckValue(dr("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("company_name"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("daihyo_name"), TypeS.Str) + " "
+                            irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("company_tel"), TypeS.Str), String).ToString
 
                     End Select
                     '--------------------------------------------------------------------------------
                 Else
 
-                    irai_add_st = BlankCheckValue(dr("irai_add1"), TypeS.str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("irai_name2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("irai_name"), TypeS.str) + " "
+                    irai_add_st = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_name2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
 
                     '敬称
-                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.str).ToString
+                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str).ToString
                         Case "001"
                             irai_add_st = irai_add_st & "様"
                         Case "002"
@@ -1517,15 +1517,15 @@ Partial Public Class Cpt_A4_laser_422_betu
                             irai_add_st = irai_add_st & "様"
                     End Select
 
-                    irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("irai_tel"), TypeS.str), String).ToString
+                    irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("irai_tel"), TypeS.Str), String).ToString
 
-                    Select Case CType(BlankCheckValue(dr("custno_print_kbn"), TypeS.str), String).ToString
+                    Select Case CType(BlankCheckValue(dr("custno_print_kbn"), TypeS.Str), String).ToString
                         Case "0"
                             irai_add_st = irai_add_st & ""
                         Case "1"
-                            irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.str), String).ToString
+                            irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.Str), String).ToString
                         Case Else
-                            irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.str), String).ToString
+                            irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.Str), String).ToString
                     End Select
 
                 End If
@@ -1540,18 +1540,18 @@ Partial Public Class Cpt_A4_laser_422_betu
                 '品名１
 
                 If CType(dr("print_flg1").ToString, String) = "1" Then
-                    hinmei_str = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.int) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su1"), TypeS.int), String).ToString), TypeS.str)
+                    hinmei_str = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su1"), TypeS.Num), String).ToString), TypeS.Str)
                 End If
                 '品名２
 
                 If CType(dr("print_flg2").ToString, String) = "1" Then
-                    hinmei_str = hinmei_str + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.int) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su2"), TypeS.int), String).ToString), TypeS.str)
+                    hinmei_str = hinmei_str + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su2"), TypeS.Num), String).ToString), TypeS.Str)
                 End If
 
                 '品名３
 
                 If CType(dr("print_flg3").ToString, String) = "1" Then
-                    hinmei_str = hinmei_str + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.int) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su3"), TypeS.int), String).ToString), TypeS.str)
+                    hinmei_str = hinmei_str + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su3"), TypeS.Num), String).ToString), TypeS.Str)
                 End If
 
                 clist.stringLT(hinmei_str, pos_x + 1.71, pos_y + 24.5, 65 / 10, 65 / 10, 6 / 10)
@@ -1608,21 +1608,21 @@ Partial Public Class Cpt_A4_laser_422_betu
                 End Select
 
                 If CType(dr("tekiyo_print_kbn").ToString, String) = "1" Then
-                    desc_str = desc_str + BlankCheckValue(dr("tekiyo"), TypeS.str)
+                    desc_str = desc_str + BlankCheckValue(dr("tekiyo"), TypeS.Str)
                 End If
 
                 If CType(dr("nosi_print_kbn").ToString, String) = "1" Then
-                    desc_str = desc_str + vbCrLf + BlankCheckValue(dr("nosi"), TypeS.str)
+                    desc_str = desc_str + vbCrLf + BlankCheckValue(dr("nosi"), TypeS.Str)
                 End If
 
-                If CType(BlankCheckValue(dr("ukeno_print_kbn"), TypeS.str), String).ToString = "1" Then
+                If CType(BlankCheckValue(dr("ukeno_print_kbn"), TypeS.Str), String).ToString = "1" Then
                     desc_str = desc_str & vbCrLf & "受付番号:" & dr("Denno").ToString & "-" & dr("sort_no").ToString
                 End If
 
                 clist.stringLT(desc_str, pos_x + 1.71, pos_y + 25.72, 65 / 10, 65 / 10, 1)
 
-                If CType(BlankCheckValue(dr("haso_print_kbn"), TypeS.str), String).ToString = "1" Then
-                    clist.stringLT("発送元：" & CType(BlankCheckValue(dr("company_name"), TypeS.str), String).ToString & vbCrLf & CType(BlankCheckValue(dr("daihyo_name"), TypeS.str), String).ToString & vbCrLf & "Tel " & CType(BlankCheckValue(dr("company_tel"), TypeS.str), String).ToString, pos_x + 0.7, pos_y + 26.73, 9, 65 / 10, 1)
+                If CType(BlankCheckValue(dr("haso_print_kbn"), TypeS.Str), String).ToString = "1" Then
+                    clist.stringLT("発送元：" & CType(BlankCheckValue(dr("company_name"), TypeS.Str), String).ToString & vbCrLf & CType(BlankCheckValue(dr("daihyo_name"), TypeS.Str), String).ToString & vbCrLf & "Tel " & CType(BlankCheckValue(dr("company_tel"), TypeS.Str), String).ToString, pos_x + 0.7, pos_y + 26.73, 9, 65 / 10, 1)
                 End If
 
                 '代引き金額
@@ -1647,7 +1647,7 @@ Partial Public Class Cpt_A4_laser_422_betu
 
                 ' siwake_cd is read through ToString, so DBNull becomes "". In that case neither
                 ' the sorting barcode nor its text is printed.
-                If BlankCheckValue(dr("siwake_cd").ToString, TypeS.str) = "" Then
+                If BlankCheckValue(dr("siwake_cd").ToString, TypeS.Str) = "" Then
                     siwake_st = ""
                 Else
                     siwake_st = CType(dr("siwake_cd").ToString, String)
@@ -1702,7 +1702,7 @@ Partial Public Class Cpt_A4_laser_422_betu
 
                 'お届け先郵便番号
 
-                zip_st = Mid(BlankCheckValue(dr("todoke_zip"), TypeS.str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.str), 4)
+                zip_st = Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 4)
 
                 clist.stringLT(zip_st, pos_x + 8.4, pos_y + 23.7, 9, 10 / 10, 5 / 10)
 
@@ -1710,10 +1710,10 @@ Partial Public Class Cpt_A4_laser_422_betu
                 'お届け先名前
                 '先頭スペースで１行空ける
                 todoke_add_st = ""
-                todoke_add_st = BlankCheckValue(dr("todoke_add1"), TypeS.str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("todoke_name2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("todoke_name"), TypeS.str) + " "
+                todoke_add_st = BlankCheckValue(dr("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_name2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
 
                 '敬称
-                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.str)
+                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         todoke_add_st = todoke_add_st & "様"
                     Case "002"
@@ -1724,15 +1724,15 @@ Partial Public Class Cpt_A4_laser_422_betu
                         todoke_add_st = todoke_add_st & "様"
                 End Select
 
-                todoke_add_st = todoke_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("todoke_tel"), TypeS.str), String).ToString
+                todoke_add_st = todoke_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("todoke_tel"), TypeS.Str), String).ToString
 
-                Select Case BlankCheckValue(dr("custno_print_kbn"), TypeS.str)
+                Select Case BlankCheckValue(dr("custno_print_kbn"), TypeS.Str)
                     Case "0"
                         todoke_add_st = todoke_add_st & ""
                     Case "1"
-                        todoke_add_st = todoke_add_st & "  №" & CType(BlankCheckValue(dr("todoke_id"), TypeS.str), String).ToString
+                        todoke_add_st = todoke_add_st & "  №" & CType(BlankCheckValue(dr("todoke_id"), TypeS.Str), String).ToString
                     Case Else
-                        todoke_add_st = todoke_add_st & "  №" & CType(BlankCheckValue(dr("todoke_id"), TypeS.str), String).ToString
+                        todoke_add_st = todoke_add_st & "  №" & CType(BlankCheckValue(dr("todoke_id"), TypeS.Str), String).ToString
                 End Select
 
                 clist.stringLT(todoke_add_st, pos_x + 7.01, pos_y + 24.02, 10, 54 / 10, 15 / 10)
@@ -1748,14 +1748,14 @@ Partial Public Class Cpt_A4_laser_422_betu
                     Select Case dr("irai_print_kbn").ToString
                         '会社
                         Case "1"
-                            zipi_st = Mid(BlankCheckValue(dr("irai_zip"), TypeS.str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.str), 4)
+                            zipi_st = Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                         '個人
                         Case "2"
-                            zipi_st = Mid(BlankCheckValue(dr("company_zip"), TypeS.str), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.str), 4)
+                            zipi_st = Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 4)
                     End Select
                     '-----------------------------------------------------------------------------
                 Else
-                    zipi_st = Mid(BlankCheckValue(dr("irai_zip"), TypeS.str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.str), 4)
+                    zipi_st = Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                 End If
                 clist.stringLT(zipi_st, pos_x + 8.4, pos_y + 25.7, 9, 10 / 10, 5 / 10)
 
@@ -1767,10 +1767,10 @@ Partial Public Class Cpt_A4_laser_422_betu
                 If dr("irai_id").ToString = dr("todoke_id").ToString Then
                     Select Case dr("irai_print_kbn").ToString
                         Case "1"
-                            irai_add_st = BlankCheckValue(dr("irai_add1"), TypeS.str).ToString + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.str).ToString _
-                                        + vbCrLf + BlankCheckValue(dr("irai_name2"), TypeS.str).ToString + vbCrLf + BlankCheckValue(dr("irai_name"), TypeS.str).ToString + " "
+                            irai_add_st = BlankCheckValue(dr("irai_add1"), TypeS.Str).ToString + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str).ToString _
+                                        + vbCrLf + BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString + vbCrLf + BlankCheckValue(dr("irai_name"), TypeS.Str).ToString + " "
 
-                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.str).ToString
+                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str).ToString
                                 Case "001"
                                     irai_add_st = irai_add_st & "様"
                                 Case "002"
@@ -1781,31 +1781,31 @@ Partial Public Class Cpt_A4_laser_422_betu
                                     irai_add_st = irai_add_st & "様"
                             End Select
 
-                            irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("irai_tel"), TypeS.str), String).ToString
+                            irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("irai_tel"), TypeS.Str), String).ToString
 
-                            Select Case CType(BlankCheckValue(dr("custno_print_kbn"), TypeS.str), String).ToString
+                            Select Case CType(BlankCheckValue(dr("custno_print_kbn"), TypeS.Str), String).ToString
                                 Case "0"
                                     irai_add_st = irai_add_st & ""
                                 Case "1"
-                                    irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.str), String).ToString
+                                    irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.Str), String).ToString
                                 Case Else
-                                    irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.str), String).ToString
+                                    irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.Str), String).ToString
                             End Select
 
 
                         Case "2"
 
-                            irai_add_st = BlankCheckValue(dr("company_add1"), TypeS.str) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("company_name"), TypeS.str) + vbCrLf + BlankCheckValue(dr("daihyo_name"), TypeS.str) + " "
-                            irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("company_tel"), TypeS.str), String).ToString
+                            irai_add_st = BlankCheckValue(dr("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("company_name"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("daihyo_name"), TypeS.Str) + " "
+                            irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("company_tel"), TypeS.Str), String).ToString
 
                     End Select
                     '--------------------------------------------------------------------------------
                 Else
 
-                    irai_add_st = BlankCheckValue(dr("irai_add1"), TypeS.str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("irai_name2"), TypeS.str) + vbCrLf + BlankCheckValue(dr("irai_name"), TypeS.str) + " "
+                    irai_add_st = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_name2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
 
                     '敬称
-                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.str).ToString
+                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str).ToString
                         Case "001"
                             irai_add_st = irai_add_st & "様"
                         Case "002"
@@ -1816,15 +1816,15 @@ Partial Public Class Cpt_A4_laser_422_betu
                             irai_add_st = irai_add_st & "様"
                     End Select
 
-                    irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("irai_tel"), TypeS.str), String).ToString
+                    irai_add_st = irai_add_st & vbCrLf & "TEL：" & CType(BlankCheckValue(dr("irai_tel"), TypeS.Str), String).ToString
 
-                    Select Case CType(BlankCheckValue(dr("custno_print_kbn"), TypeS.str), String).ToString
+                    Select Case CType(BlankCheckValue(dr("custno_print_kbn"), TypeS.Str), String).ToString
                         Case "0"
                             irai_add_st = irai_add_st & ""
                         Case "1"
-                            irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.str), String).ToString
+                            irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.Str), String).ToString
                         Case Else
-                            irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.str), String).ToString
+                            irai_add_st = irai_add_st & "  №" & CType(BlankCheckValue(dr("irai_id"), TypeS.Str), String).ToString
                     End Select
 
                 End If
@@ -1838,18 +1838,18 @@ Partial Public Class Cpt_A4_laser_422_betu
                 '品名１
 
                 If CType(dr("print_flg1").ToString, String) = "1" Then
-                    hinmei_str = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.int) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su1"), TypeS.int), String).ToString), TypeS.str)
+                    hinmei_str = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su1"), TypeS.Num), String).ToString), TypeS.Str)
                 End If
                 '品名２
 
                 If CType(dr("print_flg2").ToString, String) = "1" Then
-                    hinmei_str = hinmei_str + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.int) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su2"), TypeS.int), String).ToString), TypeS.str)
+                    hinmei_str = hinmei_str + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su2"), TypeS.Num), String).ToString), TypeS.Str)
                 End If
 
                 '品名３
 
                 If CType(dr("print_flg3").ToString, String) = "1" Then
-                    hinmei_str = hinmei_str + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.int) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su3"), TypeS.int), String).ToString), TypeS.str)
+                    hinmei_str = hinmei_str + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " & CType(BlankCheckValue(dr("Syohin_su3"), TypeS.Num), String).ToString), TypeS.Str)
                 End If
 
                 clist.stringLT(hinmei_str, pos_x + 7.01, pos_y + 28.02, 10, 65 / 10, 15 / 10)
@@ -1900,14 +1900,14 @@ Partial Public Class Cpt_A4_laser_422_betu
                 End Select
 
                 If CType(dr("tekiyo_print_kbn").ToString, String) = "1" Then
-                    desc_str = desc_str + BlankCheckValue(dr("tekiyo"), TypeS.str)
+                    desc_str = desc_str + BlankCheckValue(dr("tekiyo"), TypeS.Str)
                 End If
 
                 If CType(dr("nosi_print_kbn").ToString, String) = "1" Then
-                    desc_str = desc_str + vbCrLf + BlankCheckValue(dr("nosi"), TypeS.str)
+                    desc_str = desc_str + vbCrLf + BlankCheckValue(dr("nosi"), TypeS.Str)
                 End If
 
-                If CType(BlankCheckValue(dr("ukeno_print_kbn"), TypeS.str), String).ToString = "1" Then
+                If CType(BlankCheckValue(dr("ukeno_print_kbn"), TypeS.Str), String).ToString = "1" Then
                     desc_str = desc_str & vbCrLf & "受付番号:" & dr("Denno").ToString & "-" & dr("sort_no").ToString
                 End If
 
@@ -1935,11 +1935,11 @@ Partial Public Class Cpt_A4_laser_422_betu
                 cool_kbn = CType(dr("cool_kbn").ToString, String)
                 Select Case cool_kbn
                     Case "1"
-                        bar3.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.str), dispbmn_st1, custno_st, False, True, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
+                        bar3.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, False, True, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
                     Case "2"
-                        bar3.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.str), dispbmn_st1, custno_st, True, False, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
+                        bar3.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, True, False, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
                     Case Else
-                        bar3.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.str), dispbmn_st1, custno_st, False, False, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
+                        bar3.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, False, False, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
                 End Select
                 Dim metafile3 As Image
                 metafile3 = bar3.CreateMetafile

@@ -136,8 +136,8 @@ Partial Public Class Cpt_A4_laser_424
             Catch ex As Exception
             End Try
 
-            strTani = BlankCheckValue(dr("yubinaccount_no"), cmn.cmnModule.TypeS.strType).ToString() '郵便振替口座番号
-            strBarCode = BlankCheckValue(dr("yubinaccount_no"), cmn.cmnModule.TypeS.strType).ToString() '郵便振替口座番号
+            strTani = BlankCheckValue(dr("yubinaccount_no"), cmn.cmnModule.TypeS.Str).ToString() '郵便振替口座番号
+            strBarCode = BlankCheckValue(dr("yubinaccount_no"), cmn.cmnModule.TypeS.Str).ToString() '郵便振替口座番号
             ' The postal transfer account is padded to 14 characters first so both Insert
             ' positions always exist, even for short values. Hyphens go in at 5 and then at 7,
             ' which counts the first hyphen. The padding spaces are then removed. For example,
@@ -148,7 +148,7 @@ Partial Public Class Cpt_A4_laser_424
             ' Removing the spaces strips the padding from step 125, so only the digits and the two
             ' hyphens are printed.
             strBarCode = strBarCode.Replace(" ", "")
-            Denymd = BlankCheckValue(dr("toiawase"), cmn.cmnModule.TypeS.strType).ToString  'お問合せ番号
+            Denymd = BlankCheckValue(dr("toiawase"), cmn.cmnModule.TypeS.Str).ToString  'お問合せ番号
 
             '******************************************
             'ゆうパック（小）印字
@@ -161,15 +161,15 @@ Partial Public Class Cpt_A4_laser_424
             T_ADD = ""
             ' Mid is used so a postal code shorter than 4 characters does not throw. For example,
             ' 1000001 becomes 100-0001.
-            T_ADD = Mid(BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.strType), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.strType), 4)
+            T_ADD = Mid(BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.Str), 4)
 
             list.stringLT(T_ADD, taskm_dx + 0.8, taskm_dy + 1.2, 9, 3.5, 0.3) ' 郵便番号
 
             T_ADD = ""
-            T_ADD = BlankCheckValue(dr("todoke_add1"), cmn.cmnModule.TypeS.strType) + vbCrLf + BlankCheckValue(dr("todoke_add2"), cmn.cmnModule.TypeS.strType) + vbCrLf + BlankCheckValue(dr("todoke_name2"), cmn.cmnModule.TypeS.strType) + vbCrLf + BlankCheckValue(dr("todoke_name"), cmn.cmnModule.TypeS.strType) + " "
+            T_ADD = BlankCheckValue(dr("todoke_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), cmn.cmnModule.TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_name2"), cmn.cmnModule.TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_name"), cmn.cmnModule.TypeS.Str) + " "
             ' Honorific codes: 001 prints 様, 002 prints 御中, 003 prints 先生. Any other value,
             ' including blank, falls back to 様.
-            Select Case BlankCheckValue(dr("todoke_keisyo"), cmn.cmnModule.TypeS.strType)
+            Select Case BlankCheckValue(dr("todoke_keisyo"), cmn.cmnModule.TypeS.Str)
                 Case "001"
                     T_ADD = T_ADD & "様"
                 Case "002"
@@ -179,15 +179,15 @@ Partial Public Class Cpt_A4_laser_424
                 Case Else
                     T_ADD = T_ADD & "様"
             End Select
-            T_ADD = T_ADD & vbCrLf & "TEL：" & BlankCheckValue(dr("todoke_tel"), cmn.cmnModule.TypeS.strType).ToString   '電話番号
+            T_ADD = T_ADD & vbCrLf & "TEL：" & BlankCheckValue(dr("todoke_tel"), cmn.cmnModule.TypeS.Str).ToString   '電話番号
 
-            Select Case BlankCheckValue(dr("custno_print_kbn"), cmn.cmnModule.TypeS.strType)
+            Select Case BlankCheckValue(dr("custno_print_kbn"), cmn.cmnModule.TypeS.Str)
                 Case "0"
                     T_ADD = T_ADD & ""
                 Case "1"
-                    T_ADD = T_ADD & "  №" & BlankCheckValue(dr("todoke_id"), cmn.cmnModule.TypeS.strType).ToString   '顧客コード
+                    T_ADD = T_ADD & "  №" & BlankCheckValue(dr("todoke_id"), cmn.cmnModule.TypeS.Str).ToString   '顧客コード
                 Case Else
-                    T_ADD = T_ADD & "  №" & BlankCheckValue(dr("todoke_id"), cmn.cmnModule.TypeS.strType).ToString   '顧客コード
+                    T_ADD = T_ADD & "  №" & BlankCheckValue(dr("todoke_id"), cmn.cmnModule.TypeS.Str).ToString   '顧客コード
             End Select
             list.stringLT(T_ADD, taskm_dx + 0.8, taskm_dy + 1.5, 12, 3.3, 2.5) ' 住所
 
@@ -196,10 +196,10 @@ Partial Public Class Cpt_A4_laser_424
             '*************************
             list.FillRoundedRectangle("ご依頼主", System.Drawing.Brushes.Black, 9, taskm_dx + 0.3, taskm_dy + 4.0, 0.4, 1.6, System.Drawing.Brushes.Black, System.Drawing.Brushes.LightGray, 0.1, 1)
             T_ADD = ""
-            list.stringLT(Mid(BlankCheckValue(dr("dai_yubin"), cmn.cmnModule.TypeS.strType), 1, 3) & "-" & Mid(BlankCheckValue(dr("dai_yubin"), cmn.cmnModule.TypeS.strType), 4), taskm_dx + 0.8, taskm_dy + 4.05, 9, 3.5, 0.3) ' 郵便番号
+            list.stringLT(Mid(BlankCheckValue(dr("dai_yubin"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("dai_yubin"), cmn.cmnModule.TypeS.Str), 4), taskm_dx + 0.8, taskm_dy + 4.05, 9, 3.5, 0.3) ' 郵便番号
             T_ADD = ""
-            T_ADD = BlankCheckValue(dr("dai_add1"), cmn.cmnModule.TypeS.strType).ToString & vbCrLf & BlankCheckValue(dr("dai_add2"), cmn.cmnModule.TypeS.strType).ToString & vbCrLf & BlankCheckValue(dr("dai_add3"), cmn.cmnModule.TypeS.strType).ToString & vbCrLf & BlankCheckValue(dr("dai_name"), cmn.cmnModule.TypeS.strType).ToString
-            T_ADD = T_ADD & vbCrLf & "TEL：" & BlankCheckValue(dr("dai_tel"), cmn.cmnModule.TypeS.strType).ToString   '電話番号
+            T_ADD = BlankCheckValue(dr("dai_add1"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr("dai_add2"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr("dai_add3"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr("dai_name"), cmn.cmnModule.TypeS.Str).ToString
+            T_ADD = T_ADD & vbCrLf & "TEL：" & BlankCheckValue(dr("dai_tel"), cmn.cmnModule.TypeS.Str).ToString   '電話番号
             list.stringLC(T_ADD, taskm_dx + 0.8, taskm_dy + 4.3, 10, 3.3, 1.3)  ' 住所
 
             '*****************
@@ -238,13 +238,13 @@ Partial Public Class Cpt_A4_laser_424
 
             T_ADD = ""
             If dr("print_flg1").ToString = "1" Then
-                T_ADD = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), cmn.cmnModule.TypeS.strType) & IIf(BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.lngType) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.lngType).ToString), cmn.cmnModule.TypeS.strType)
+                T_ADD = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), cmn.cmnModule.TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             If dr("print_flg2").ToString = "1" Then
-                T_ADD = T_ADD + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), cmn.cmnModule.TypeS.strType) & IIf(BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.lngType) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.lngType).ToString), cmn.cmnModule.TypeS.strType)
+                T_ADD = T_ADD + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), cmn.cmnModule.TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             If dr("print_flg3").ToString = "1" Then
-                T_ADD = T_ADD + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), cmn.cmnModule.TypeS.strType) & IIf(BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.lngType) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.lngType).ToString), cmn.cmnModule.TypeS.strType)
+                T_ADD = T_ADD + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), cmn.cmnModule.TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             list.stringLT(T_ADD, taskm_dx + 5.1, taskm_dy + 2.0, 9, 4.3, 0.8) ' 品名
 
@@ -298,16 +298,16 @@ Partial Public Class Cpt_A4_laser_424
                     T_ADD = "冷凍  "
             End Select
             If dr("tekiyo_print_kbn").ToString = "1" Then
-                T_ADD = T_ADD + BlankCheckValue(dr("tekiyo"), cmn.cmnModule.TypeS.strType)
+                T_ADD = T_ADD + BlankCheckValue(dr("tekiyo"), cmn.cmnModule.TypeS.Str)
             End If
 
             If dr("nosi_print_kbn").ToString = "1" Then
-                T_ADD = T_ADD + vbCrLf + BlankCheckValue(dr("nosi"), cmn.cmnModule.TypeS.strType)
+                T_ADD = T_ADD + vbCrLf + BlankCheckValue(dr("nosi"), cmn.cmnModule.TypeS.Str)
             End If
 
             ' Denno and sort_no are read directly, without BlankCheckValue. A null value prints as
             ' empty.
-            If BlankCheckValue(dr("ukeno_print_kbn"), cmn.cmnModule.TypeS.strType).ToString = "1" Then
+            If BlankCheckValue(dr("ukeno_print_kbn"), cmn.cmnModule.TypeS.Str).ToString = "1" Then
                 T_ADD = T_ADD + vbCrLf + "受付番号:" + dr("Denno").ToString + "-" + dr("sort_no").ToString
             End If
             list.stringLT(T_ADD, taskm_dx + 5.1, taskm_dy + 3.1, 6.5, 4.3, 0.6)
@@ -326,16 +326,16 @@ Partial Public Class Cpt_A4_laser_424
             ' bank_yutyo_kbn 0 prints only the postal transfer account number. Any other value
             ' prints the bank code, bank name, branch code, branch name and the type codes
             ' instead. The account-holder name below is printed in both cases.
-            If BlankCheckValue(dr("bank_yutyo_kbn"), cmn.cmnModule.TypeS.strType).ToString = "0" Then
+            If BlankCheckValue(dr("bank_yutyo_kbn"), cmn.cmnModule.TypeS.Str).ToString = "0" Then
                 list.stringLT(strBarCode, taskm_dx + 6.5, taskm_dy + 3.7, 7, 3, 0.3)
             Else
-                list.stringLT(BlankCheckValue(dr("bank_cd"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 6.5, taskm_dy + 4.0, 7, 1, 0.3)        '金融機関コード
-                list.stringLT(BlankCheckValue(dr("bank_name"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 7.5, taskm_dy + 4.0, 7, 2, 0.3)      '金融機関名
-                list.stringLT(BlankCheckValue(dr("bank_siten_cd"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 6.5, taskm_dy + 4.3, 7, 1, 0.3)  '支店コード
-                list.stringLT(BlankCheckValue(dr("bank_siten_name"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 7.5, taskm_dy + 4.3, 7, 2, 0.3)  '支店名
+                list.stringLT(BlankCheckValue(dr("bank_cd"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 6.5, taskm_dy + 4.0, 7, 1, 0.3)        '金融機関コード
+                list.stringLT(BlankCheckValue(dr("bank_name"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 7.5, taskm_dy + 4.0, 7, 2, 0.3)      '金融機関名
+                list.stringLT(BlankCheckValue(dr("bank_siten_cd"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 6.5, taskm_dy + 4.3, 7, 1, 0.3)  '支店コード
+                list.stringLT(BlankCheckValue(dr("bank_siten_name"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 7.5, taskm_dy + 4.3, 7, 2, 0.3)  '支店名
 
                 ' Only codes 1 to 6 print a label. Any other bank_kbn leaves the field empty.
-                Select Case BlankCheckValue(dr("bank_kbn"), cmn.cmnModule.TypeS.strType).ToString
+                Select Case BlankCheckValue(dr("bank_kbn"), cmn.cmnModule.TypeS.Str).ToString
                     Case "1"
                         list.stringLT("1 銀行", taskm_dx + 6.5, taskm_dy + 4.6, 7, 1, 0.3)
                     Case "2"
@@ -349,7 +349,7 @@ Partial Public Class Cpt_A4_laser_424
                     Case "6"
                         list.stringLT("6 その他", taskm_dx + 6.5, taskm_dy + 4.6, 7, 1, 0.3)
                 End Select
-                Select Case BlankCheckValue(dr("koza_kbn"), cmn.cmnModule.TypeS.strType).ToString
+                Select Case BlankCheckValue(dr("koza_kbn"), cmn.cmnModule.TypeS.Str).ToString
                     Case "1"
                         list.stringLT("1 普通", taskm_dx + 8.95, taskm_dy + 4.6, 7, 1.5, 0.3)
                     Case "2"
@@ -357,12 +357,12 @@ Partial Public Class Cpt_A4_laser_424
                     Case "3"
                         list.stringLT("4 貯蓄", taskm_dx + 8.95, taskm_dy + 4.6, 7, 1.5, 0.3)
                 End Select
-                list.stringLT(BlankCheckValue(dr("bank_koza_no"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 6.5, taskm_dy + 4.9, 7, 3, 0.3)    '口座番号
+                list.stringLT(BlankCheckValue(dr("bank_koza_no"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 6.5, taskm_dy + 4.9, 7, 3, 0.3)    '口座番号
             End If
 
             ' The account-holder name is converted to full-width characters so that half-width
             ' kana and ASCII take up the same width as the other entries.
-            list.stringLT(StrConv(BlankCheckValue(dr("dai_koza_name"), cmn.cmnModule.TypeS.strType).ToString, VbStrConv.Wide), taskm_dx + 6.5, taskm_dy + 5.2, 7, 2.5, 0.6) '加入者名
+            list.stringLT(StrConv(BlankCheckValue(dr("dai_koza_name"), cmn.cmnModule.TypeS.Str).ToString, VbStrConv.Wide), taskm_dx + 6.5, taskm_dy + 5.2, 7, 2.5, 0.6) '加入者名
             ' The brush is set to DarkGray again before each header cell, so each call stands
             ' alone if these blocks are moved or reordered.
             list.setbrushColor(System.Drawing.Brushes.DarkGray)
@@ -389,15 +389,15 @@ Partial Public Class Cpt_A4_laser_424
             list.line(taskm_dx + 5.8, taskm_dy + 5.9, taskm_dx + 9.7, taskm_dy + 5.9, 0.1)
 
             'ケース特殊取扱料金
-            If BlankCheckValue(dr("haso_print_kbn"), cmn.cmnModule.TypeS.strType).ToString = "1" Then
+            If BlankCheckValue(dr("haso_print_kbn"), cmn.cmnModule.TypeS.Str).ToString = "1" Then
             End If
 
             Dim strKokNo As String
             strKokNo = ""
             ' The printed customer code joins the same four parts with hyphens, and appears only
             ' when none of them is blank.
-            If BlankCheckValue(dr("kok1"), cmn.cmnModule.TypeS.strType).ToString <> "" And BlankCheckValue(dr("kok2"), cmn.cmnModule.TypeS.strType).ToString <> "" And BlankCheckValue(dr("kok3"), cmn.cmnModule.TypeS.strType).ToString <> "" And BlankCheckValue(dr("kok4"), cmn.cmnModule.TypeS.strType).ToString <> "" Then
-                strKokNo = BlankCheckValue(dr("kok1"), cmn.cmnModule.TypeS.strType).ToString & "-" & BlankCheckValue(dr("kok2"), cmn.cmnModule.TypeS.strType).ToString & "-" & BlankCheckValue(dr("kok3"), cmn.cmnModule.TypeS.strType).ToString & "-" & BlankCheckValue(dr("kok4"), cmn.cmnModule.TypeS.strType).ToString
+            If BlankCheckValue(dr("kok1"), cmn.cmnModule.TypeS.Str).ToString <> "" And BlankCheckValue(dr("kok2"), cmn.cmnModule.TypeS.Str).ToString <> "" And BlankCheckValue(dr("kok3"), cmn.cmnModule.TypeS.Str).ToString <> "" And BlankCheckValue(dr("kok4"), cmn.cmnModule.TypeS.Str).ToString <> "" Then
+                strKokNo = BlankCheckValue(dr("kok1"), cmn.cmnModule.TypeS.Str).ToString & "-" & BlankCheckValue(dr("kok2"), cmn.cmnModule.TypeS.Str).ToString & "-" & BlankCheckValue(dr("kok3"), cmn.cmnModule.TypeS.Str).ToString & "-" & BlankCheckValue(dr("kok4"), cmn.cmnModule.TypeS.Str).ToString
 
                 list.stringLT(strKokNo, taskm_dx + 4.7, taskm_dy + 6.9, 6.5, 5, 0.2)
             End If
@@ -412,13 +412,13 @@ Partial Public Class Cpt_A4_laser_424
             'お届け先
             list.FillRoundedRectangle("お届先", System.Drawing.Brushes.Black, 9, taskm_dx + 10.2, taskm_dy + 1.1, 0.4, 2.6, System.Drawing.Brushes.Black, System.Drawing.Brushes.LightGray, 0.1, 1)
             T_ADD = ""
-            T_ADD = Mid(BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.strType), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.strType), 4)
+            T_ADD = Mid(BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.Str), 4)
 
             list.stringLT(T_ADD, taskm_dx + 10.7, taskm_dy + 1.1, 9, 3, 0.3) ' 郵便番号
 
             T_ADD = ""
-            T_ADD = BlankCheckValue(dr("todoke_add1"), cmn.cmnModule.TypeS.strType) + vbCrLf + BlankCheckValue(dr("todoke_add2"), cmn.cmnModule.TypeS.strType) + vbCrLf + BlankCheckValue(dr("todoke_name2"), cmn.cmnModule.TypeS.strType) + vbCrLf + BlankCheckValue(dr("todoke_name"), cmn.cmnModule.TypeS.strType) + " "
-            Select Case BlankCheckValue(dr("todoke_keisyo"), cmn.cmnModule.TypeS.strType)
+            T_ADD = BlankCheckValue(dr("todoke_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), cmn.cmnModule.TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_name2"), cmn.cmnModule.TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_name"), cmn.cmnModule.TypeS.Str) + " "
+            Select Case BlankCheckValue(dr("todoke_keisyo"), cmn.cmnModule.TypeS.Str)
                 Case "001"
                     T_ADD = T_ADD & "様"
                 Case "002"
@@ -428,26 +428,26 @@ Partial Public Class Cpt_A4_laser_424
                 Case Else
                     T_ADD = T_ADD & "様"
             End Select
-            T_ADD = T_ADD & vbCrLf & "TEL：" & BlankCheckValue(dr("todoke_tel"), cmn.cmnModule.TypeS.strType).ToString   '電話番号
+            T_ADD = T_ADD & vbCrLf & "TEL：" & BlankCheckValue(dr("todoke_tel"), cmn.cmnModule.TypeS.Str).ToString   '電話番号
 
-            Select Case BlankCheckValue(dr("custno_print_kbn"), cmn.cmnModule.TypeS.strType)
+            Select Case BlankCheckValue(dr("custno_print_kbn"), cmn.cmnModule.TypeS.Str)
                 Case "0"
                     T_ADD = T_ADD & ""
                 Case "1"
-                    T_ADD = T_ADD & "  №" & BlankCheckValue(dr("todoke_id"), cmn.cmnModule.TypeS.strType).ToString  '顧客コード
+                    T_ADD = T_ADD & "  №" & BlankCheckValue(dr("todoke_id"), cmn.cmnModule.TypeS.Str).ToString  '顧客コード
                 Case Else
-                    T_ADD = T_ADD & "  №" & BlankCheckValue(dr("todoke_id"), cmn.cmnModule.TypeS.strType).ToString  '顧客コード
+                    T_ADD = T_ADD & "  №" & BlankCheckValue(dr("todoke_id"), cmn.cmnModule.TypeS.Str).ToString  '顧客コード
             End Select
             list.stringLT(T_ADD, taskm_dx + 10.7, taskm_dy + 1.5, 12, 3, 2.2) ' 住所
 
             '依頼主
             list.FillRoundedRectangle("ご依頼主", System.Drawing.Brushes.Black, 9, taskm_dx + 10.2, taskm_dy + 3.7, 0.4, 1.6, System.Drawing.Brushes.Black, System.Drawing.Brushes.LightGray, 0.1, 1)
             T_ADD = ""
-            list.stringLT(Mid(BlankCheckValue(dr("dai_yubin"), cmn.cmnModule.TypeS.strType), 1, 3) & "-" & Mid(BlankCheckValue(dr("dai_yubin"), cmn.cmnModule.TypeS.strType), 4), taskm_dx + 10.7, taskm_dy + 3.7, 9, 3.5, 0.3) ' 郵便番号
+            list.stringLT(Mid(BlankCheckValue(dr("dai_yubin"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("dai_yubin"), cmn.cmnModule.TypeS.Str), 4), taskm_dx + 10.7, taskm_dy + 3.7, 9, 3.5, 0.3) ' 郵便番号
             T_ADD = ""
 
-            T_ADD = BlankCheckValue(dr("dai_add1"), cmn.cmnModule.TypeS.strType).ToString & vbCrLf & BlankCheckValue(dr("dai_add2"), cmn.cmnModule.TypeS.strType).ToString & vbCrLf & BlankCheckValue(dr("dai_add3"), cmn.cmnModule.TypeS.strType).ToString & vbCrLf & BlankCheckValue(dr("dai_name"), cmn.cmnModule.TypeS.strType).ToString
-            T_ADD = T_ADD & vbCrLf & "TEL：" & BlankCheckValue(dr("dai_tel"), cmn.cmnModule.TypeS.strType).ToString    '電話番号
+            T_ADD = BlankCheckValue(dr("dai_add1"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr("dai_add2"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr("dai_add3"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr("dai_name"), cmn.cmnModule.TypeS.Str).ToString
+            T_ADD = T_ADD & vbCrLf & "TEL：" & BlankCheckValue(dr("dai_tel"), cmn.cmnModule.TypeS.Str).ToString    '電話番号
             list.stringLC(T_ADD, taskm_dx + 10.7, taskm_dy + 4.1, 10, 3, 1.2) ' 住所
 
             '配達日付指定
@@ -512,13 +512,13 @@ Partial Public Class Cpt_A4_laser_424
             Select Case dr("cool_kbn").ToString
                 Case "1"
                     'QR クール
-                    barcode.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.strType), strHaitatuDate, strJikanCd, False, True, True, Convert.ToInt64(dr("daibiki_amount")).ToString, strPackBarCode)
+                    barcode.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.Str), strHaitatuDate, strJikanCd, False, True, True, Convert.ToInt64(dr("daibiki_amount")).ToString, strPackBarCode)
                 Case "2"
                     'QR 冷凍
-                    barcode.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.strType), strHaitatuDate, strJikanCd, True, False, True, Convert.ToInt64(dr("daibiki_amount")).ToString, strPackBarCode)
+                    barcode.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.Str), strHaitatuDate, strJikanCd, True, False, True, Convert.ToInt64(dr("daibiki_amount")).ToString, strPackBarCode)
                 Case Else
                     'QR 常温
-                    barcode.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.strType), strHaitatuDate, strJikanCd, False, False, True, Convert.ToInt64(dr("daibiki_amount")).ToString, strPackBarCode)
+                    barcode.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.Str), strHaitatuDate, strJikanCd, False, False, True, Convert.ToInt64(dr("daibiki_amount")).ToString, strPackBarCode)
             End Select
 
             Dim img As Image = barcode.CreateMetafile()
@@ -582,13 +582,13 @@ Partial Public Class Cpt_A4_laser_424
             list.FillRoundedRectangle("品名", System.Drawing.Brushes.Black, 5, taskm_dx + 16.1, taskm_dy + 1.5, 0.3, 0.6, System.Drawing.Brushes.Black, System.Drawing.Brushes.White, 0.1, 1)
             T_ADD = ""
             If dr("print_flg1").ToString = "1" Then
-                T_ADD = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), cmn.cmnModule.TypeS.strType) & IIf(BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.lngType) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.lngType).ToString), cmn.cmnModule.TypeS.strType)
+                T_ADD = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), cmn.cmnModule.TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             If dr("print_flg2").ToString = "1" Then
-                T_ADD = T_ADD + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), cmn.cmnModule.TypeS.strType) & IIf(BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.lngType) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.lngType).ToString), cmn.cmnModule.TypeS.strType)
+                T_ADD = T_ADD + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), cmn.cmnModule.TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             If dr("print_flg3").ToString = "1" Then
-                T_ADD = T_ADD + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), cmn.cmnModule.TypeS.strType) & IIf(BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.lngType) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.lngType).ToString), cmn.cmnModule.TypeS.strType)
+                T_ADD = T_ADD + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), cmn.cmnModule.TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             list.stringLT(T_ADD, taskm_dx + 16.5, taskm_dy + 1.5, 9, 3.4, 0.6) ' 品名
 
@@ -637,14 +637,14 @@ Partial Public Class Cpt_A4_laser_424
                     T_ADD = "冷凍  "
             End Select
             If dr("tekiyo_print_kbn").ToString = "1" Then
-                T_ADD = T_ADD + BlankCheckValue(dr("tekiyo"), cmn.cmnModule.TypeS.strType)
+                T_ADD = T_ADD + BlankCheckValue(dr("tekiyo"), cmn.cmnModule.TypeS.Str)
             End If
 
             If dr("nosi_print_kbn").ToString = "1" Then
-                T_ADD = T_ADD + vbCrLf + BlankCheckValue(dr("nosi"), cmn.cmnModule.TypeS.strType)
+                T_ADD = T_ADD + vbCrLf + BlankCheckValue(dr("nosi"), cmn.cmnModule.TypeS.Str)
             End If
 
-            If BlankCheckValue(dr("ukeno_print_kbn"), cmn.cmnModule.TypeS.strType).ToString = "1" Then
+            If BlankCheckValue(dr("ukeno_print_kbn"), cmn.cmnModule.TypeS.Str).ToString = "1" Then
                 T_ADD = T_ADD + vbCrLf + "受付番号:" + dr("Denno").ToString + "-" + dr("sort_no").ToString
             End If
             list.stringLT(T_ADD, taskm_dx + 16.5, taskm_dy + 2.3, 9, 3.4, 0.6)
@@ -660,18 +660,18 @@ Partial Public Class Cpt_A4_laser_424
             list.FillRoundedRectangle("口座番号", System.Drawing.Brushes.Black, 5, taskm_dx + 16.1, taskm_dy + 3.7, 1, 0.2, System.Drawing.Brushes.Black, System.Drawing.Brushes.White, 0.1, 1)
             list.FillRoundedRectangle("加入者名" & vbCrLf & "カタカナ", System.Drawing.Brushes.Black, 5, taskm_dx + 16.1, taskm_dy + 3.9, 1, 0.4, System.Drawing.Brushes.Black, System.Drawing.Brushes.White, 0.1, 1)
 
-            If BlankCheckValue(dr("bank_yutyo_kbn"), cmn.cmnModule.TypeS.strType).ToString = "0" Then
+            If BlankCheckValue(dr("bank_yutyo_kbn"), cmn.cmnModule.TypeS.Str).ToString = "0" Then
                 list.stringLT(strBarCode, taskm_dx + 17.2, taskm_dy + 2.9, 7, 2.7, 0.2)
             Else
-                list.stringLT(BlankCheckValue(dr("bank_cd"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 17.2, taskm_dy + 3.1, 7, 1, 0.2)            '金融機関コード
+                list.stringLT(BlankCheckValue(dr("bank_cd"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 17.2, taskm_dy + 3.1, 7, 1, 0.2)            '金融機関コード
 
-                list.stringLT(BlankCheckValue(dr("bank_name"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 18.2, taskm_dy + 3.1, 7, 1.7, 0.2)          '金融機関名
+                list.stringLT(BlankCheckValue(dr("bank_name"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 18.2, taskm_dy + 3.1, 7, 1.7, 0.2)          '金融機関名
 
-                list.stringLT(BlankCheckValue(dr("bank_siten_cd"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 17.2, taskm_dy + 3.3, 7, 1, 0.2)        '支店コード
+                list.stringLT(BlankCheckValue(dr("bank_siten_cd"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 17.2, taskm_dy + 3.3, 7, 1, 0.2)        '支店コード
 
-                list.stringLT(BlankCheckValue(dr("bank_siten_name"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 18.2, taskm_dy + 3.3, 7, 1.7, 0.2)      '支店名
+                list.stringLT(BlankCheckValue(dr("bank_siten_name"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 18.2, taskm_dy + 3.3, 7, 1.7, 0.2)      '支店名
 
-                Select Case BlankCheckValue(dr("bank_kbn"), cmn.cmnModule.TypeS.strType).ToString
+                Select Case BlankCheckValue(dr("bank_kbn"), cmn.cmnModule.TypeS.Str).ToString
                     Case "1"
                         list.stringLT("1 銀行", taskm_dx + 17.2, taskm_dy + 3.5, 7, 1, 0.2)
                     Case "2"
@@ -685,7 +685,7 @@ Partial Public Class Cpt_A4_laser_424
                     Case "6"
                         list.stringLT("6 その他", taskm_dx + 17.2, taskm_dy + 3.5, 7, 1, 0.2)
                 End Select
-                Select Case BlankCheckValue(dr("koza_kbn"), cmn.cmnModule.TypeS.strType).ToString
+                Select Case BlankCheckValue(dr("koza_kbn"), cmn.cmnModule.TypeS.Str).ToString
                     Case "1"
                         list.stringLT("1 普通", taskm_dx + 19.25, taskm_dy + 3.5, 7, 1.5, 0.2)
                     Case "2"
@@ -693,10 +693,10 @@ Partial Public Class Cpt_A4_laser_424
                     Case "3"
                         list.stringLT("4 貯蓄", taskm_dx + 19.25, taskm_dy + 3.5, 7, 1.5, 0.2)
                 End Select
-                list.stringLT(BlankCheckValue(dr("bank_koza_no"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 17.2, taskm_dy + 3.7, 7, 3, 0.2)      '口座番号
+                list.stringLT(BlankCheckValue(dr("bank_koza_no"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 17.2, taskm_dy + 3.7, 7, 3, 0.2)      '口座番号
             End If
 
-            list.stringLT(StrConv(BlankCheckValue(dr("dai_koza_name"), cmn.cmnModule.TypeS.strType).ToString, VbStrConv.Wide), taskm_dx + 17.2, taskm_dy + 3.9, 7, 2.5, 0.4) '加入者名
+            list.stringLT(StrConv(BlankCheckValue(dr("dai_koza_name"), cmn.cmnModule.TypeS.Str).ToString, VbStrConv.Wide), taskm_dx + 17.2, taskm_dy + 3.9, 7, 2.5, 0.4) '加入者名
 
             list.setbrushColor(System.Drawing.Brushes.DarkGray)
             list.wakufillText("サイズ", System.Drawing.Brushes.Black, taskm_dx + 16.1, taskm_dy + 4.4, 0.8, 0.3, 6)   '運賃枠
@@ -720,8 +720,8 @@ Partial Public Class Cpt_A4_laser_424
             list.line(taskm_dx + 17.0, taskm_dy + 5.0, taskm_dx + 20.1, taskm_dy + 5.0, 0.1)
             list.line(taskm_dx + 17.0, taskm_dy + 4.4, taskm_dx + 20.1, taskm_dy + 4.4, 0.1)
 
-            If BlankCheckValue(dr("kok1"), cmn.cmnModule.TypeS.strType).ToString <> "" And BlankCheckValue(dr("kok2"), cmn.cmnModule.TypeS.strType).ToString <> "" And BlankCheckValue(dr("kok3"), cmn.cmnModule.TypeS.strType).ToString <> "" And BlankCheckValue(dr("kok4"), cmn.cmnModule.TypeS.strType).ToString <> "" Then
-                strKokNo = BlankCheckValue(dr("kok1"), cmn.cmnModule.TypeS.strType).ToString & "-" & BlankCheckValue(dr("kok2"), cmn.cmnModule.TypeS.strType).ToString & "-" & BlankCheckValue(dr("kok3"), cmn.cmnModule.TypeS.strType).ToString & "-" & BlankCheckValue(dr("kok4"), cmn.cmnModule.TypeS.strType).ToString
+            If BlankCheckValue(dr("kok1"), cmn.cmnModule.TypeS.Str).ToString <> "" And BlankCheckValue(dr("kok2"), cmn.cmnModule.TypeS.Str).ToString <> "" And BlankCheckValue(dr("kok3"), cmn.cmnModule.TypeS.Str).ToString <> "" And BlankCheckValue(dr("kok4"), cmn.cmnModule.TypeS.Str).ToString <> "" Then
+                strKokNo = BlankCheckValue(dr("kok1"), cmn.cmnModule.TypeS.Str).ToString & "-" & BlankCheckValue(dr("kok2"), cmn.cmnModule.TypeS.Str).ToString & "-" & BlankCheckValue(dr("kok3"), cmn.cmnModule.TypeS.Str).ToString & "-" & BlankCheckValue(dr("kok4"), cmn.cmnModule.TypeS.Str).ToString
 
                 list.stringLT(strKokNo, taskm_dx + 16.1, taskm_dy + 5.2, 6.5, 5, 0.2)
             End If
@@ -771,8 +771,8 @@ Partial Public Class Cpt_A4_laser_424
             ' used rather than AndAlso, so all four are always read. The parts are joined without
             ' separators inside CID. For example, 1234, 5678, 90 and 12 give CCH:01;CID:1234567890
             ' 12 written together as 123456789012, followed by ;CPD::.
-            If BlankCheckValue(dr("kok1"), cmn.cmnModule.TypeS.strType).ToString <> "" And BlankCheckValue(dr("kok2"), cmn.cmnModule.TypeS.strType).ToString <> "" And BlankCheckValue(dr("kok3"), cmn.cmnModule.TypeS.strType).ToString <> "" And BlankCheckValue(dr("kok4"), cmn.cmnModule.TypeS.strType).ToString <> "" Then
-                strCustQr = "CCH:" & "01" & ";" & "CID:" & BlankCheckValue(dr("kok1"), cmn.cmnModule.TypeS.strType).ToString & BlankCheckValue(dr("kok2"), cmn.cmnModule.TypeS.strType).ToString & BlankCheckValue(dr("kok3"), cmn.cmnModule.TypeS.strType).ToString & BlankCheckValue(dr("kok4"), cmn.cmnModule.TypeS.strType).ToString & ";CPD::"
+            If BlankCheckValue(dr("kok1"), cmn.cmnModule.TypeS.Str).ToString <> "" And BlankCheckValue(dr("kok2"), cmn.cmnModule.TypeS.Str).ToString <> "" And BlankCheckValue(dr("kok3"), cmn.cmnModule.TypeS.Str).ToString <> "" And BlankCheckValue(dr("kok4"), cmn.cmnModule.TypeS.Str).ToString <> "" Then
+                strCustQr = "CCH:" & "01" & ";" & "CID:" & BlankCheckValue(dr("kok1"), cmn.cmnModule.TypeS.Str).ToString & BlankCheckValue(dr("kok2"), cmn.cmnModule.TypeS.Str).ToString & BlankCheckValue(dr("kok3"), cmn.cmnModule.TypeS.Str).ToString & BlankCheckValue(dr("kok4"), cmn.cmnModule.TypeS.Str).ToString & ";CPD::"
             End If
 
             ' strCustQr stays empty when any kok part is blank. Each later drawing of this QR and
@@ -797,12 +797,12 @@ Partial Public Class Cpt_A4_laser_424
 
             '** お届け先 **
             T_ADD = ""
-            T_ADD = Mid(BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.strType), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.strType), 4)
-            list.stringLT("〒 " & T_ADD & "       TEL：" & BlankCheckValue(dr("todoke_tel"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 1.4, taskm_dy + 8.7, 11, 9, 0.5)
+            T_ADD = Mid(BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.Str), 4)
+            list.stringLT("〒 " & T_ADD & "       TEL：" & BlankCheckValue(dr("todoke_tel"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 1.4, taskm_dy + 8.7, 11, 9, 0.5)
 
             T_ADD = ""
-            T_ADD = BlankCheckValue(dr("todoke_add1"), cmn.cmnModule.TypeS.strType) + vbCrLf + BlankCheckValue(dr("todoke_add2"), cmn.cmnModule.TypeS.strType) + vbCrLf + BlankCheckValue(dr("todoke_name2"), cmn.cmnModule.TypeS.strType) + vbCrLf + BlankCheckValue(dr("todoke_name"), cmn.cmnModule.TypeS.strType) + " "
-            Select Case BlankCheckValue(dr("todoke_keisyo"), cmn.cmnModule.TypeS.strType)
+            T_ADD = BlankCheckValue(dr("todoke_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), cmn.cmnModule.TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_name2"), cmn.cmnModule.TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_name"), cmn.cmnModule.TypeS.Str) + " "
+            Select Case BlankCheckValue(dr("todoke_keisyo"), cmn.cmnModule.TypeS.Str)
                 Case "001"
                     T_ADD = T_ADD & "様"
                 Case "002"
@@ -813,13 +813,13 @@ Partial Public Class Cpt_A4_laser_424
                     T_ADD = T_ADD & "様"
             End Select
 
-            Select Case BlankCheckValue(dr("custno_print_kbn"), cmn.cmnModule.TypeS.strType)
+            Select Case BlankCheckValue(dr("custno_print_kbn"), cmn.cmnModule.TypeS.Str)
                 Case "0"
                     T_ADD = T_ADD & ""
                 Case "1"
-                    T_ADD = T_ADD & "            №" & BlankCheckValue(dr("todoke_id"), cmn.cmnModule.TypeS.strType).ToString   '顧客コード
+                    T_ADD = T_ADD & "            №" & BlankCheckValue(dr("todoke_id"), cmn.cmnModule.TypeS.Str).ToString   '顧客コード
                 Case Else
-                    T_ADD = T_ADD & "            №" & BlankCheckValue(dr("todoke_id"), cmn.cmnModule.TypeS.strType).ToString   '顧客コード
+                    T_ADD = T_ADD & "            №" & BlankCheckValue(dr("todoke_id"), cmn.cmnModule.TypeS.Str).ToString   '顧客コード
             End Select
             list.stringLT(T_ADD, taskm_dx + 1.4, taskm_dy + 9.3, 12, 7.3, 3) ' 住所
 
@@ -831,11 +831,11 @@ Partial Public Class Cpt_A4_laser_424
 
             '** ご依頼主 **
             T_ADD = ""
-            T_ADD = Mid(BlankCheckValue(dr("dai_yubin"), cmn.cmnModule.TypeS.strType), 1, 3) & "-" & Mid(BlankCheckValue(dr("dai_yubin"), cmn.cmnModule.TypeS.strType), 4)
-            list.stringLT("〒 " & T_ADD & "       TEL：" & BlankCheckValue(dr("dai_tel"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 1.4, taskm_dy + 13.0, 11, 9, 0.5)
+            T_ADD = Mid(BlankCheckValue(dr("dai_yubin"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("dai_yubin"), cmn.cmnModule.TypeS.Str), 4)
+            list.stringLT("〒 " & T_ADD & "       TEL：" & BlankCheckValue(dr("dai_tel"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 1.4, taskm_dy + 13.0, 11, 9, 0.5)
 
             T_ADD = ""
-            T_ADD = BlankCheckValue(dr("dai_add1"), cmn.cmnModule.TypeS.strType).ToString & vbCrLf & BlankCheckValue(dr("dai_add2"), cmn.cmnModule.TypeS.strType).ToString & vbCrLf & BlankCheckValue(dr("dai_add3"), cmn.cmnModule.TypeS.strType).ToString & vbCrLf & BlankCheckValue(dr("dai_name"), cmn.cmnModule.TypeS.strType).ToString
+            T_ADD = BlankCheckValue(dr("dai_add1"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr("dai_add2"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr("dai_add3"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr("dai_name"), cmn.cmnModule.TypeS.Str).ToString
 
             list.stringLC(T_ADD, taskm_dx + 1.4, taskm_dy + 13.6, 12, 9, 2.3) ' 住所
 
@@ -870,13 +870,13 @@ Partial Public Class Cpt_A4_laser_424
             '** 品名 **
             T_ADD = ""
             If dr("print_flg1").ToString = "1" Then
-                T_ADD = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), cmn.cmnModule.TypeS.strType) & IIf(BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.lngType) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.lngType).ToString), cmn.cmnModule.TypeS.strType)
+                T_ADD = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), cmn.cmnModule.TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             If dr("print_flg2").ToString = "1" Then
-                T_ADD = T_ADD + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), cmn.cmnModule.TypeS.strType) & IIf(BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.lngType) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.lngType).ToString), cmn.cmnModule.TypeS.strType)
+                T_ADD = T_ADD + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), cmn.cmnModule.TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             If dr("print_flg3").ToString = "1" Then
-                T_ADD = T_ADD + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), cmn.cmnModule.TypeS.strType) & IIf(BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.lngType) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.lngType).ToString), cmn.cmnModule.TypeS.strType)
+                T_ADD = T_ADD + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), cmn.cmnModule.TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             list.stringLT(T_ADD, taskm_dx + 15.7, taskm_dy + 9.7, 9, 1.8, 0.4) ' 品名
 
@@ -917,30 +917,30 @@ Partial Public Class Cpt_A4_laser_424
                     T_ADD = "冷凍  "
             End Select
             If dr("tekiyo_print_kbn").ToString = "1" Then
-                T_ADD = T_ADD + BlankCheckValue(dr("tekiyo"), cmn.cmnModule.TypeS.strType)
+                T_ADD = T_ADD + BlankCheckValue(dr("tekiyo"), cmn.cmnModule.TypeS.Str)
             End If
 
             If dr("nosi_print_kbn").ToString = "1" Then
-                T_ADD = T_ADD + vbCrLf + BlankCheckValue(dr("nosi"), cmn.cmnModule.TypeS.strType)
+                T_ADD = T_ADD + vbCrLf + BlankCheckValue(dr("nosi"), cmn.cmnModule.TypeS.Str)
             End If
 
-            If BlankCheckValue(dr("ukeno_print_kbn"), cmn.cmnModule.TypeS.strType).ToString = "1" Then
+            If BlankCheckValue(dr("ukeno_print_kbn"), cmn.cmnModule.TypeS.Str).ToString = "1" Then
                 T_ADD = T_ADD + vbCrLf + "受付番号:" + dr("Denno").ToString + "-" + dr("sort_no").ToString
             End If
             list.stringLT(T_ADD, taskm_dx + 18.0, taskm_dy + 9.7, 9, 1.8, 0.4)
             '** 郵便振替依頼人口座 **
-            If BlankCheckValue(dr("bank_yutyo_kbn"), cmn.cmnModule.TypeS.strType).ToString = "0" Then
+            If BlankCheckValue(dr("bank_yutyo_kbn"), cmn.cmnModule.TypeS.Str).ToString = "0" Then
                 list.stringLT(strBarCode, taskm_dx + 11.7, taskm_dy + 11.3, 12, 3, 0.5)
             Else
-                list.stringLT(BlankCheckValue(dr("bank_cd"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 11.7, taskm_dy + 12.2, 12, 1, 0.8)            '金融機関コード
+                list.stringLT(BlankCheckValue(dr("bank_cd"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 11.7, taskm_dy + 12.2, 12, 1, 0.8)            '金融機関コード
 
-                list.stringLT(BlankCheckValue(dr("bank_name"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 13.4, taskm_dy + 12.2, 12, 6, 0.5)          '金融機関名
+                list.stringLT(BlankCheckValue(dr("bank_name"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 13.4, taskm_dy + 12.2, 12, 6, 0.5)          '金融機関名
 
-                list.stringLT(BlankCheckValue(dr("bank_siten_cd"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 11.7, taskm_dy + 13.1, 12, 0.8, 0.5)        '支店コード
+                list.stringLT(BlankCheckValue(dr("bank_siten_cd"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 11.7, taskm_dy + 13.1, 12, 0.8, 0.5)        '支店コード
 
-                list.stringLT(BlankCheckValue(dr("bank_siten_name"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 13.4, taskm_dy + 13.1, 12, 6, 0.5)      '支店名
+                list.stringLT(BlankCheckValue(dr("bank_siten_name"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 13.4, taskm_dy + 13.1, 12, 6, 0.5)      '支店名
 
-                Select Case BlankCheckValue(dr("bank_kbn"), cmn.cmnModule.TypeS.strType).ToString
+                Select Case BlankCheckValue(dr("bank_kbn"), cmn.cmnModule.TypeS.Str).ToString
                     Case "1"
                         list.stringLT("1", taskm_dx + 11.8, taskm_dy + 14, 12, 1, 0.5)
                     Case "2"
@@ -956,7 +956,7 @@ Partial Public Class Cpt_A4_laser_424
                 End Select
 
                 ' Codes 1 to 3 print a digit. Any other koza_kbn leaves the field empty.
-                Select Case BlankCheckValue(dr("koza_kbn"), cmn.cmnModule.TypeS.strType).ToString
+                Select Case BlankCheckValue(dr("koza_kbn"), cmn.cmnModule.TypeS.Str).ToString
                     Case "1"
                         list.stringLT("1", taskm_dx + 14.7, taskm_dy + 14, 12, 2.5, 0.5)
                     Case "2"
@@ -964,10 +964,10 @@ Partial Public Class Cpt_A4_laser_424
                     Case "3"
                         list.stringLT("4", taskm_dx + 14.7, taskm_dy + 14, 12, 2.5, 0.5)
                 End Select
-                list.stringLT(BlankCheckValue(dr("bank_koza_no"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 16.9, taskm_dy + 14, 12, 2.5, 0.5)    '口座番号
+                list.stringLT(BlankCheckValue(dr("bank_koza_no"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 16.9, taskm_dy + 14, 12, 2.5, 0.5)    '口座番号
             End If
             '** 加入者名 **
-            list.stringLT(StrConv(BlankCheckValue(dr("dai_koza_name"), cmn.cmnModule.TypeS.strType).ToString, VbStrConv.Wide), taskm_dx + 11.7, taskm_dy + 14.9, 12, 8, 1.8) '加入者名
+            list.stringLT(StrConv(BlankCheckValue(dr("dai_koza_name"), cmn.cmnModule.TypeS.Str).ToString, VbStrConv.Wide), taskm_dx + 11.7, taskm_dy + 14.9, 12, 8, 1.8) '加入者名
 
             If Denymd <> "" Then
                 Dim imgNw2 As Image = newbarcode.CreateMetafile()
@@ -996,7 +996,7 @@ Partial Public Class Cpt_A4_laser_424
             Dim strSiwake As String
             ' Blank and null sort codes both give an empty strSiwake, and no Code39 code or sort
             ' text is drawn.
-            If BlankCheckValue(dr("siwake_cd").ToString, cmn.cmnModule.TypeS.strType) = "" Then
+            If BlankCheckValue(dr("siwake_cd").ToString, cmn.cmnModule.TypeS.Str) = "" Then
                 strSiwake = ""
             Else
                 strSiwake = dr("siwake_cd").ToString
@@ -1039,13 +1039,13 @@ Partial Public Class Cpt_A4_laser_424
             '** お届け先 **
             list.FillRoundedRectangle("お届先", System.Drawing.Brushes.Black, 9, taskm_dx + 1.2, taskm_dy + 21.0, 0.4, 2.6, System.Drawing.Brushes.Black, System.Drawing.Brushes.LightGray, 0.1, 1)
             T_ADD = ""
-            T_ADD = Mid(BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.strType), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.strType), 4)
+            T_ADD = Mid(BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.Str), 4)
 
             list.stringLT(T_ADD, taskm_dx + 1.7, taskm_dy + 21.0, 9, 4.8, 0.3) ' 郵便番号
 
             T_ADD = ""
-            T_ADD = BlankCheckValue(dr("todoke_add1"), cmn.cmnModule.TypeS.strType) + vbCrLf + BlankCheckValue(dr("todoke_add2"), cmn.cmnModule.TypeS.strType) + vbCrLf + BlankCheckValue(dr("todoke_name2"), cmn.cmnModule.TypeS.strType) + vbCrLf + BlankCheckValue(dr("todoke_name"), cmn.cmnModule.TypeS.strType) + " "
-            Select Case BlankCheckValue(dr("todoke_keisyo"), cmn.cmnModule.TypeS.strType)
+            T_ADD = BlankCheckValue(dr("todoke_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), cmn.cmnModule.TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_name2"), cmn.cmnModule.TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_name"), cmn.cmnModule.TypeS.Str) + " "
+            Select Case BlankCheckValue(dr("todoke_keisyo"), cmn.cmnModule.TypeS.Str)
                 Case "001"
                     T_ADD = T_ADD & "様"
                 Case "002"
@@ -1055,15 +1055,15 @@ Partial Public Class Cpt_A4_laser_424
                 Case Else
                     T_ADD = T_ADD & "様"
             End Select
-            T_ADD = T_ADD & vbCrLf & "TEL：" & BlankCheckValue(dr("todoke_tel"), cmn.cmnModule.TypeS.strType).ToString   '電話番号
+            T_ADD = T_ADD & vbCrLf & "TEL：" & BlankCheckValue(dr("todoke_tel"), cmn.cmnModule.TypeS.Str).ToString   '電話番号
 
-            Select Case BlankCheckValue(dr("custno_print_kbn"), cmn.cmnModule.TypeS.strType)
+            Select Case BlankCheckValue(dr("custno_print_kbn"), cmn.cmnModule.TypeS.Str)
                 Case "0"
                     T_ADD = T_ADD & ""
                 Case "1"
-                    T_ADD = T_ADD & "  №" & BlankCheckValue(dr("todoke_id"), cmn.cmnModule.TypeS.strType).ToString  '顧客コード
+                    T_ADD = T_ADD & "  №" & BlankCheckValue(dr("todoke_id"), cmn.cmnModule.TypeS.Str).ToString  '顧客コード
                 Case Else
-                    T_ADD = T_ADD & "  №" & BlankCheckValue(dr("todoke_id"), cmn.cmnModule.TypeS.strType).ToString  '顧客コード
+                    T_ADD = T_ADD & "  №" & BlankCheckValue(dr("todoke_id"), cmn.cmnModule.TypeS.Str).ToString  '顧客コード
             End Select
             list.stringLT(T_ADD, taskm_dx + 1.7, taskm_dy + 21.4, 12, 4.8, 2.2) ' 住所
 
@@ -1072,11 +1072,11 @@ Partial Public Class Cpt_A4_laser_424
             '*************************
             list.FillRoundedRectangle("ご依頼主", System.Drawing.Brushes.Black, 7, taskm_dx + 1.2, taskm_dy + 23.6, 0.4, 1.6, System.Drawing.Brushes.Black, System.Drawing.Brushes.LightGray, 0.1, 1)
             T_ADD = ""
-            T_ADD = Mid(BlankCheckValue(dr("dai_yubin"), cmn.cmnModule.TypeS.strType), 1, 3) & "-" & Mid(BlankCheckValue(dr("dai_yubin"), cmn.cmnModule.TypeS.strType), 4)
+            T_ADD = Mid(BlankCheckValue(dr("dai_yubin"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("dai_yubin"), cmn.cmnModule.TypeS.Str), 4)
             list.stringLT(T_ADD, taskm_dx + 1.7, taskm_dy + 23.6, 9, 4.8, 0.3) ' 郵便番号
             T_ADD = ""
-            T_ADD = BlankCheckValue(dr("dai_add1"), cmn.cmnModule.TypeS.strType).ToString & vbCrLf & BlankCheckValue(dr("dai_add2"), cmn.cmnModule.TypeS.strType).ToString & vbCrLf & BlankCheckValue(dr("dai_add3"), cmn.cmnModule.TypeS.strType).ToString & vbCrLf & BlankCheckValue(dr("dai_name"), cmn.cmnModule.TypeS.strType).ToString
-            T_ADD = T_ADD & vbCrLf & "TEL：" & BlankCheckValue(dr("dai_tel"), cmn.cmnModule.TypeS.strType).ToString   '電話番号
+            T_ADD = BlankCheckValue(dr("dai_add1"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr("dai_add2"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr("dai_add3"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr("dai_name"), cmn.cmnModule.TypeS.Str).ToString
+            T_ADD = T_ADD & vbCrLf & "TEL：" & BlankCheckValue(dr("dai_tel"), cmn.cmnModule.TypeS.Str).ToString   '電話番号
             list.stringLC(T_ADD, taskm_dx + 1.7, taskm_dy + 24.0, 10, 4.8, 1.2) ' 住所
 
             '** 代引　金額 **
@@ -1091,13 +1091,13 @@ Partial Public Class Cpt_A4_laser_424
             '** 品名 **
             T_ADD = ""
             If dr("print_flg1").ToString = "1" Then
-                T_ADD = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), cmn.cmnModule.TypeS.strType) & IIf(BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.lngType) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.lngType).ToString), cmn.cmnModule.TypeS.strType)
+                T_ADD = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), cmn.cmnModule.TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             If dr("print_flg2").ToString = "1" Then
-                T_ADD = T_ADD + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), cmn.cmnModule.TypeS.strType) & IIf(BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.lngType) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.lngType).ToString), cmn.cmnModule.TypeS.strType)
+                T_ADD = T_ADD + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), cmn.cmnModule.TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             If dr("print_flg3").ToString = "1" Then
-                T_ADD = T_ADD + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), cmn.cmnModule.TypeS.strType) & IIf(BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.lngType) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.lngType).ToString), cmn.cmnModule.TypeS.strType)
+                T_ADD = T_ADD + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), cmn.cmnModule.TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             list.stringLT(T_ADD, taskm_dx + 6.8, taskm_dy + 26.2, 9, 1.4, 0.6) ' 品名
 
@@ -1137,14 +1137,14 @@ Partial Public Class Cpt_A4_laser_424
                     T_ADD = "冷凍  "
             End Select
             If dr("tekiyo_print_kbn").ToString = "1" Then
-                T_ADD = T_ADD + BlankCheckValue(dr("tekiyo"), cmn.cmnModule.TypeS.strType)
+                T_ADD = T_ADD + BlankCheckValue(dr("tekiyo"), cmn.cmnModule.TypeS.Str)
             End If
 
             If dr("nosi_print_kbn").ToString = "1" Then
-                T_ADD = T_ADD + vbCrLf + BlankCheckValue(dr("nosi"), cmn.cmnModule.TypeS.strType)
+                T_ADD = T_ADD + vbCrLf + BlankCheckValue(dr("nosi"), cmn.cmnModule.TypeS.Str)
             End If
 
-            If BlankCheckValue(dr("ukeno_print_kbn"), cmn.cmnModule.TypeS.strType).ToString = "1" Then
+            If BlankCheckValue(dr("ukeno_print_kbn"), cmn.cmnModule.TypeS.Str).ToString = "1" Then
                 T_ADD = T_ADD + vbCrLf + "受付番号:" + dr("Denno").ToString + "-" + dr("sort_no").ToString
             End If
             list.stringLT(T_ADD, taskm_dx + 6.8, taskm_dy + 27.35, 9, 1.4, 0.6)
@@ -1184,13 +1184,13 @@ Partial Public Class Cpt_A4_laser_424
             'お届け先
             list.FillRoundedRectangle("お届先", System.Drawing.Brushes.Black, 9, taskm_dx + 9.0, taskm_dy + 21.0, 0.4, 1.5, System.Drawing.Brushes.Black, System.Drawing.Brushes.LightGray, 0.1, 1)
             T_ADD = ""
-            T_ADD = Mid(BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.strType), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.strType), 4)
+            T_ADD = Mid(BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.Str), 4)
 
             list.stringLT(T_ADD, taskm_dx + 9.5, taskm_dy + 21.0, 9, 3, 0.3) ' 郵便番号
 
             T_ADD = ""
-            T_ADD = BlankCheckValue(dr("todoke_add1"), cmn.cmnModule.TypeS.strType) + vbCrLf + BlankCheckValue(dr("todoke_add2"), cmn.cmnModule.TypeS.strType) + vbCrLf + BlankCheckValue(dr("todoke_name2"), cmn.cmnModule.TypeS.strType) + vbCrLf + BlankCheckValue(dr("todoke_name"), cmn.cmnModule.TypeS.strType) + " "
-            Select Case BlankCheckValue(dr("todoke_keisyo"), cmn.cmnModule.TypeS.strType)
+            T_ADD = BlankCheckValue(dr("todoke_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), cmn.cmnModule.TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_name2"), cmn.cmnModule.TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_name"), cmn.cmnModule.TypeS.Str) + " "
+            Select Case BlankCheckValue(dr("todoke_keisyo"), cmn.cmnModule.TypeS.Str)
                 Case "001"
                     T_ADD = T_ADD & "様"
                 Case "002"
@@ -1200,15 +1200,15 @@ Partial Public Class Cpt_A4_laser_424
                 Case Else
                     T_ADD = T_ADD & "様"
             End Select
-            T_ADD = T_ADD & vbCrLf & "TEL：" & BlankCheckValue(dr("todoke_tel"), cmn.cmnModule.TypeS.strType).ToString   '電話番号
+            T_ADD = T_ADD & vbCrLf & "TEL：" & BlankCheckValue(dr("todoke_tel"), cmn.cmnModule.TypeS.Str).ToString   '電話番号
 
-            Select Case BlankCheckValue(dr("custno_print_kbn"), cmn.cmnModule.TypeS.strType)
+            Select Case BlankCheckValue(dr("custno_print_kbn"), cmn.cmnModule.TypeS.Str)
                 Case "0"
                     T_ADD = T_ADD & ""
                 Case "1"
-                    T_ADD = T_ADD & "  №" & BlankCheckValue(dr("todoke_id"), cmn.cmnModule.TypeS.strType).ToString  '顧客コード
+                    T_ADD = T_ADD & "  №" & BlankCheckValue(dr("todoke_id"), cmn.cmnModule.TypeS.Str).ToString  '顧客コード
                 Case Else
-                    T_ADD = T_ADD & "  №" & BlankCheckValue(dr("todoke_id"), cmn.cmnModule.TypeS.strType).ToString  '顧客コード
+                    T_ADD = T_ADD & "  №" & BlankCheckValue(dr("todoke_id"), cmn.cmnModule.TypeS.Str).ToString  '顧客コード
             End Select
             list.stringLT(T_ADD, taskm_dx + 9.5, taskm_dy + 21.4, 9, 3, 1.1) ' 住所
 
@@ -1217,12 +1217,12 @@ Partial Public Class Cpt_A4_laser_424
             '*************************
             list.FillRoundedRectangle("ご依頼主", System.Drawing.Brushes.Black, 7, taskm_dx + 9.0, taskm_dy + 22.5, 0.4, 1, System.Drawing.Brushes.Black, System.Drawing.Brushes.LightGray, 0.1, 1)
             T_ADD = ""
-            T_ADD = Mid(BlankCheckValue(dr("dai_yubin"), cmn.cmnModule.TypeS.strType), 1, 3) & "-" & Mid(BlankCheckValue(dr("dai_yubin"), cmn.cmnModule.TypeS.strType), 4)
+            T_ADD = Mid(BlankCheckValue(dr("dai_yubin"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("dai_yubin"), cmn.cmnModule.TypeS.Str), 4)
 
             list.stringLT(T_ADD, taskm_dx + 9.5, taskm_dy + 22.5, 8, 3, 0.2) ' 郵便番号
             T_ADD = ""
-            T_ADD = BlankCheckValue(dr("dai_add1"), cmn.cmnModule.TypeS.strType).ToString & vbCrLf & BlankCheckValue(dr("dai_add2"), cmn.cmnModule.TypeS.strType).ToString & vbCrLf & BlankCheckValue(dr("dai_add3"), cmn.cmnModule.TypeS.strType).ToString & vbCrLf & BlankCheckValue(dr("dai_name"), cmn.cmnModule.TypeS.strType).ToString
-            T_ADD = T_ADD & vbCrLf & "TEL：" & BlankCheckValue(dr("dai_tel"), cmn.cmnModule.TypeS.strType).ToString   '電話番号
+            T_ADD = BlankCheckValue(dr("dai_add1"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr("dai_add2"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr("dai_add3"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr("dai_name"), cmn.cmnModule.TypeS.Str).ToString
+            T_ADD = T_ADD & vbCrLf & "TEL：" & BlankCheckValue(dr("dai_tel"), cmn.cmnModule.TypeS.Str).ToString   '電話番号
             list.stringLC(T_ADD, taskm_dx + 9.5, taskm_dy + 22.8, 9, 3, 0.7) ' 住所
 
             '*************************
@@ -1231,13 +1231,13 @@ Partial Public Class Cpt_A4_laser_424
             list.FillRoundedRectangle("品名", System.Drawing.Brushes.Black, 7, taskm_dx + 9.0, taskm_dy + 23.6, 0.3, 0.6, System.Drawing.Brushes.Black, System.Drawing.Brushes.White, 0.1, 1)
             T_ADD = ""
             If dr("print_flg1").ToString = "1" Then
-                T_ADD = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), cmn.cmnModule.TypeS.strType) & IIf(BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.lngType) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.lngType).ToString), cmn.cmnModule.TypeS.strType)
+                T_ADD = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), cmn.cmnModule.TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             If dr("print_flg2").ToString = "1" Then
-                T_ADD = T_ADD + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), cmn.cmnModule.TypeS.strType) & IIf(BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.lngType) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.lngType).ToString), cmn.cmnModule.TypeS.strType)
+                T_ADD = T_ADD + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), cmn.cmnModule.TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             If dr("print_flg3").ToString = "1" Then
-                T_ADD = T_ADD + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), cmn.cmnModule.TypeS.strType) & IIf(BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.lngType) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.lngType).ToString), cmn.cmnModule.TypeS.strType)
+                T_ADD = T_ADD + vbCrLf + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), cmn.cmnModule.TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             list.stringLT(T_ADD, taskm_dx + 9.4, taskm_dy + 23.6, 9, 3, 0.6) ' 品名
 
@@ -1285,14 +1285,14 @@ Partial Public Class Cpt_A4_laser_424
                     T_ADD = "冷凍  "
             End Select
             If dr("tekiyo_print_kbn").ToString = "1" Then
-                T_ADD = T_ADD + BlankCheckValue(dr("tekiyo"), cmn.cmnModule.TypeS.strType)
+                T_ADD = T_ADD + BlankCheckValue(dr("tekiyo"), cmn.cmnModule.TypeS.Str)
             End If
 
             If dr("nosi_print_kbn").ToString = "1" Then
-                T_ADD = T_ADD + vbCrLf + BlankCheckValue(dr("nosi"), cmn.cmnModule.TypeS.strType)
+                T_ADD = T_ADD + vbCrLf + BlankCheckValue(dr("nosi"), cmn.cmnModule.TypeS.Str)
             End If
 
-            If BlankCheckValue(dr("ukeno_print_kbn"), cmn.cmnModule.TypeS.strType).ToString = "1" Then
+            If BlankCheckValue(dr("ukeno_print_kbn"), cmn.cmnModule.TypeS.Str).ToString = "1" Then
                 T_ADD = T_ADD + vbCrLf + "受付番号:" + dr("Denno").ToString + "-" + dr("sort_no").ToString
             End If
             list.stringLT(T_ADD, taskm_dx + 9.4, taskm_dy + 24.5, 6.5, 3, 0.6)
@@ -1300,8 +1300,8 @@ Partial Public Class Cpt_A4_laser_424
             '*********************************
             '郵便振替口座番号
             '*********************************
-            If BlankCheckValue(dr("kok1"), cmn.cmnModule.TypeS.strType).ToString <> "" And BlankCheckValue(dr("kok2"), cmn.cmnModule.TypeS.strType).ToString <> "" And BlankCheckValue(dr("kok3"), cmn.cmnModule.TypeS.strType).ToString <> "" And BlankCheckValue(dr("kok4"), cmn.cmnModule.TypeS.strType).ToString <> "" Then
-                strKokNo = BlankCheckValue(dr("kok1"), cmn.cmnModule.TypeS.strType).ToString & "-" & BlankCheckValue(dr("kok2"), cmn.cmnModule.TypeS.strType).ToString & "-" & BlankCheckValue(dr("kok3"), cmn.cmnModule.TypeS.strType).ToString & "-" & BlankCheckValue(dr("kok4"), cmn.cmnModule.TypeS.strType).ToString
+            If BlankCheckValue(dr("kok1"), cmn.cmnModule.TypeS.Str).ToString <> "" And BlankCheckValue(dr("kok2"), cmn.cmnModule.TypeS.Str).ToString <> "" And BlankCheckValue(dr("kok3"), cmn.cmnModule.TypeS.Str).ToString <> "" And BlankCheckValue(dr("kok4"), cmn.cmnModule.TypeS.Str).ToString <> "" Then
+                strKokNo = BlankCheckValue(dr("kok1"), cmn.cmnModule.TypeS.Str).ToString & "-" & BlankCheckValue(dr("kok2"), cmn.cmnModule.TypeS.Str).ToString & "-" & BlankCheckValue(dr("kok3"), cmn.cmnModule.TypeS.Str).ToString & "-" & BlankCheckValue(dr("kok4"), cmn.cmnModule.TypeS.Str).ToString
 
                 list.stringLT(strKokNo, taskm_dx + 9.5, taskm_dy + 25.2, 6.5, 5, 0.2)
             End If
@@ -1331,20 +1331,20 @@ Partial Public Class Cpt_A4_laser_424
             list.stringRC(strPackBarCode, taskm_dx + 15.2, taskm_dy + 24.1, 2, 0.5, 9)
 
             '** 郵便振替依頼人口座 **
-            If BlankCheckValue(dr("bank_yutyo_kbn"), cmn.cmnModule.TypeS.strType).ToString = "0" Then
+            If BlankCheckValue(dr("bank_yutyo_kbn"), cmn.cmnModule.TypeS.Str).ToString = "0" Then
                 list.stringLT(strBarCode, taskm_dx + 15.2, taskm_dy + 24.9, 12, 2, 0.5) '口座記号番号
             Else
                 ' In the large section the bank and account type codes are printed as bare digits.
                 ' The printed form supplies the labels next to them.
-                list.stringLT(BlankCheckValue(dr("bank_cd"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 9.4, taskm_dy + 25.7, 12, 0.8, 0.5) '金融機関コード
+                list.stringLT(BlankCheckValue(dr("bank_cd"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 9.4, taskm_dy + 25.7, 12, 0.8, 0.5) '金融機関コード
 
-                list.stringLT(BlankCheckValue(dr("bank_name"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 10.9, taskm_dy + 25.7, 12, 4, 0.5) '金融機関名
+                list.stringLT(BlankCheckValue(dr("bank_name"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 10.9, taskm_dy + 25.7, 12, 4, 0.5) '金融機関名
 
-                list.stringLT(BlankCheckValue(dr("bank_siten_cd"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 9.4, taskm_dy + 26.6, 12, 0.8, 0.5) '支店コード
+                list.stringLT(BlankCheckValue(dr("bank_siten_cd"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 9.4, taskm_dy + 26.6, 12, 0.8, 0.5) '支店コード
 
-                list.stringLT(BlankCheckValue(dr("bank_siten_name"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 10.9, taskm_dy + 26.6, 12, 3.1, 0.5) '支店名
+                list.stringLT(BlankCheckValue(dr("bank_siten_name"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 10.9, taskm_dy + 26.6, 12, 3.1, 0.5) '支店名
 
-                Select Case BlankCheckValue(dr("bank_kbn"), cmn.cmnModule.TypeS.strType).ToString
+                Select Case BlankCheckValue(dr("bank_kbn"), cmn.cmnModule.TypeS.Str).ToString
                     Case "1"
                         list.stringLT("1", taskm_dx + 15.9, taskm_dy + 25.7, 12, 1, 0.5)
                     Case "2"
@@ -1359,7 +1359,7 @@ Partial Public Class Cpt_A4_laser_424
                         list.stringLT("6", taskm_dx + 15.9, taskm_dy + 25.7, 12, 1, 0.5)
                 End Select
 
-                Select Case BlankCheckValue(dr("koza_kbn"), cmn.cmnModule.TypeS.strType).ToString
+                Select Case BlankCheckValue(dr("koza_kbn"), cmn.cmnModule.TypeS.Str).ToString
                     Case "1"
                         list.stringLT("1", taskm_dx + 14.9, taskm_dy + 26.6, 12, 2.5, 0.5)
                     Case "2"
@@ -1367,10 +1367,10 @@ Partial Public Class Cpt_A4_laser_424
                     Case "3"
                         list.stringLT("4", taskm_dx + 14.9, taskm_dy + 26.6, 12, 2.5, 0.5)
                 End Select
-                list.stringLT(BlankCheckValue(dr("bank_koza_no"), cmn.cmnModule.TypeS.strType).ToString, taskm_dx + 16.6, taskm_dy + 26.6, 12, 1, 0.5)    '口座番号
+                list.stringLT(BlankCheckValue(dr("bank_koza_no"), cmn.cmnModule.TypeS.Str).ToString, taskm_dx + 16.6, taskm_dy + 26.6, 12, 1, 0.5)    '口座番号
             End If
             '** 加入者名 **
-            list.stringLT(StrConv(BlankCheckValue(dr("dai_koza_name"), cmn.cmnModule.TypeS.strType).ToString, VbStrConv.Wide), taskm_dx + 9.4, taskm_dy + 27.4, 12, 6.5, 0.5)          '加入者名
+            list.stringLT(StrConv(BlankCheckValue(dr("dai_koza_name"), cmn.cmnModule.TypeS.Str).ToString, VbStrConv.Wide), taskm_dx + 9.4, taskm_dy + 27.4, 12, 6.5, 0.5)          '加入者名
 
             list.stringLT("ゆうパック", taskm_dx + 16.4, taskm_dy + 27.4, 12, 1, 0.5)
 

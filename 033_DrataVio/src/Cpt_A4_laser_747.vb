@@ -206,22 +206,22 @@ Public Class Cpt_A4_laser_747
                 fixds.ReadXml(My.Application.Info.DirectoryPath & "\" & "fixyprint.xml")
                 If fixds.Tables.Count > 0 Then
                     For Each fixrow As DataRow In fixds.Tables(0).Rows
-                        If BlankCheckValue(fixrow("prtno"), TypeS.ZEN).ToString = fixname Then
+                        If BlankCheckValue(fixrow("prtno"), TypeS.Str).ToString = fixname Then
                             ' Field order is 0 prtno, 1 x, 2 y, 3 x1, 4 y1, 5 wid, 6 heig, 7
                             ' syurui, 8 moji, 9 mojisize, and the drawing loop reads them by these
                             ' indexes. A missing column throws, loading stops, and the entries
                             ' read so far are kept.
                             Dim st(9) As String
-                            st(0) = BlankCheckValue(fixrow("prtno"), TypeS.ZEN).ToString
-                            st(1) = BlankCheckValue(fixrow("x"), TypeS.ZEN).ToString
-                            st(2) = BlankCheckValue(fixrow("y"), TypeS.ZEN).ToString
-                            st(3) = BlankCheckValue(fixrow("x1"), TypeS.ZEN).ToString
-                            st(4) = BlankCheckValue(fixrow("y1"), TypeS.ZEN).ToString
-                            st(5) = BlankCheckValue(fixrow("wid"), TypeS.ZEN).ToString
-                            st(6) = BlankCheckValue(fixrow("heig"), TypeS.ZEN).ToString
-                            st(7) = BlankCheckValue(fixrow("syurui"), TypeS.ZEN).ToString
-                            st(8) = BlankCheckValue(fixrow("moji"), TypeS.ZEN).ToString
-                            st(9) = BlankCheckValue(fixrow("mojisize"), TypeS.ZEN).ToString
+                            st(0) = BlankCheckValue(fixrow("prtno"), TypeS.Str).ToString
+                            st(1) = BlankCheckValue(fixrow("x"), TypeS.Str).ToString
+                            st(2) = BlankCheckValue(fixrow("y"), TypeS.Str).ToString
+                            st(3) = BlankCheckValue(fixrow("x1"), TypeS.Str).ToString
+                            st(4) = BlankCheckValue(fixrow("y1"), TypeS.Str).ToString
+                            st(5) = BlankCheckValue(fixrow("wid"), TypeS.Str).ToString
+                            st(6) = BlankCheckValue(fixrow("heig"), TypeS.Str).ToString
+                            st(7) = BlankCheckValue(fixrow("syurui"), TypeS.Str).ToString
+                            st(8) = BlankCheckValue(fixrow("moji"), TypeS.Str).ToString
+                            st(9) = BlankCheckValue(fixrow("mojisize"), TypeS.Str).ToString
                             fixprintdata.Add(st)
                         End If
                     Next
@@ -333,7 +333,7 @@ Public Class Cpt_A4_laser_747
 
             End Try
 
-            toiawase = BlankCheckValue(row("toiawase"), TypeS.ZEN).ToString
+            toiawase = BlankCheckValue(row("toiawase"), TypeS.Str).ToString
 
             Dim xoffset As Decimal
             Dim yoffset As Decimal
@@ -385,8 +385,8 @@ Public Class Cpt_A4_laser_747
             tokui = ""
             ' Mid does not throw on short input: "1234567" gives "123-4567", "12" gives "12-", and
             ' an empty zip prints just "-".
-            tokui = Mid(BlankCheckValue(row("todoke_zip"), TypeS.ZEN), 1, 3) & "-" & _
-                 Mid(BlankCheckValue(row("todoke_zip"), TypeS.ZEN), 4)
+            tokui = Mid(BlankCheckValue(row("todoke_zip"), TypeS.Str), 1, 3) & "-" & _
+                 Mid(BlankCheckValue(row("todoke_zip"), TypeS.Str), 4)
             list.stringLT(tokui, x + 11.6, y + 2.8, 8, 2.5, _
                    0.3)
             list.stringLT(tokui, x + 11.6 + xoffset, y + 2.8, 8, 2.5, _
@@ -399,14 +399,14 @@ Public Class Cpt_A4_laser_747
             End If
 
             '届け先TEL
-            list.stringLT("TEL：" & BlankCheckValue(row("todoke_tel"), TypeS.ZEN).ToString, x + 13, y + 2.8, 8, 3, _
+            list.stringLT("TEL：" & BlankCheckValue(row("todoke_tel"), TypeS.Str).ToString, x + 13, y + 2.8, 8, 3, _
                    0.3)
-            list.stringLT("TEL：" & BlankCheckValue(row("todoke_tel"), TypeS.ZEN).ToString, x + 13 + xoffset, y + 2.8, 8, 3, _
+            list.stringLT("TEL：" & BlankCheckValue(row("todoke_tel"), TypeS.Str).ToString, x + 13 + xoffset, y + 2.8, 8, 3, _
                    0.3)
             If mode748 Then
-                list.stringLT("TEL：" & BlankCheckValue(row("todoke_tel"), TypeS.ZEN).ToString, x + 13, y + 2.8 + yoffset, 8, 3, _
+                list.stringLT("TEL：" & BlankCheckValue(row("todoke_tel"), TypeS.Str).ToString, x + 13, y + 2.8 + yoffset, 8, 3, _
                       0.3)
-                list.stringLT("TEL：" & BlankCheckValue(row("todoke_tel"), TypeS.ZEN).ToString, x + 13 + xoffset, y + 2.8 + yoffset, 8, 3, _
+                list.stringLT("TEL：" & BlankCheckValue(row("todoke_tel"), TypeS.Str).ToString, x + 13 + xoffset, y + 2.8 + yoffset, 8, 3, _
                       0.3)
             End If
 
@@ -414,9 +414,9 @@ Public Class Cpt_A4_laser_747
             tokui = ""
             ' The address has three lines: address 1, address 2, then the company or care-of name.
             ' The person's name is drawn separately below.
-            tokui = BlankCheckValue(row("todoke_add1"), TypeS.ZEN) + vbCrLf + _
-                     BlankCheckValue(row("todoke_add2"), TypeS.ZEN) + vbCrLf + _
-                     BlankCheckValue(row("todoke_name2"), TypeS.ZEN)
+            tokui = BlankCheckValue(row("todoke_add1"), TypeS.Str) + vbCrLf + _
+                     BlankCheckValue(row("todoke_add2"), TypeS.Str) + vbCrLf + _
+                     BlankCheckValue(row("todoke_name2"), TypeS.Str)
             list.stringLT(tokui, x + 11.6, y + 3.1, 11, 5.7, 1)
             list.stringLT(tokui, x + 11.6 + xoffset, y + 3.1, 11, 5.7, 1)
             If mode748 Then
@@ -426,10 +426,10 @@ Public Class Cpt_A4_laser_747
 
             '届け先名前
             tokui = ""
-            tokui = BlankCheckValue(row("todoke_name"), TypeS.ZEN) + " "
+            tokui = BlankCheckValue(row("todoke_name"), TypeS.Str) + " "
             ' Honorific codes: "001" and any unknown or empty code give 様, "002" gives 御中, and
             ' "003" gives 先生. The same table is used for the sender and in the lower panels.
-            Select Case BlankCheckValue(row("todoke_keisyo"), TypeS.ZEN)
+            Select Case BlankCheckValue(row("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     tokui += "様"
                 Case "002"
@@ -455,16 +455,16 @@ Public Class Cpt_A4_laser_747
             If row("irai_id").ToString = row("todoke_id").ToString Then
                 Select Case row("irai_print_kbn").ToString
                     Case "1"
-                        tokui = Mid(BlankCheckValue(row("irai_zip"), TypeS.ZEN), 1, 3) & "-" & _
-                            Mid(BlankCheckValue(row("irai_zip"), TypeS.ZEN), 4)
+                        tokui = Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 1, 3) & "-" & _
+                            Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 4)
                     Case "2"
                         'coop設定：貸し出し可(自社番号に置き換え・差出人=届け先になる)
-                        tokui = Mid(BlankCheckValue(row("company_zip"), TypeS.ZEN), 1, 3) & "-" & _
-                            Mid(BlankCheckValue(row("company_zip"), TypeS.ZEN), 4)
+                        tokui = Mid(BlankCheckValue(row("company_zip"), TypeS.Str), 1, 3) & "-" & _
+                            Mid(BlankCheckValue(row("company_zip"), TypeS.Str), 4)
                 End Select
             Else
-                tokui = Mid(BlankCheckValue(row("irai_zip"), TypeS.ZEN), 1, 3) & "-" & _
-                  Mid(BlankCheckValue(row("irai_zip"), TypeS.ZEN), 4)
+                tokui = Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 1, 3) & "-" & _
+                  Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 4)
             End If
 
             list.stringLT(tokui, x + 11.6, y + 4.6, 8, 2.5, _
@@ -485,21 +485,21 @@ Public Class Cpt_A4_laser_747
             If row("irai_id").ToString = row("todoke_id").ToString Then
                 Select Case row("irai_print_kbn").ToString
                     Case "1"
-                        list.stringLT("TEL：" & BlankCheckValue(row("irai_tel"), TypeS.ZEN).ToString, x + 13, y + 4.6, 8, 3, _
+                        list.stringLT("TEL：" & BlankCheckValue(row("irai_tel"), TypeS.Str).ToString, x + 13, y + 4.6, 8, 3, _
                        0.3)
-                        list.stringLT("TEL：" & BlankCheckValue(row("irai_tel"), TypeS.ZEN).ToString, x + 13 + xoffset, y + 4.6, 8, 3, _
+                        list.stringLT("TEL：" & BlankCheckValue(row("irai_tel"), TypeS.Str).ToString, x + 13 + xoffset, y + 4.6, 8, 3, _
                        0.3)
                         If mode748 Then
-                            list.stringLT("TEL：" & BlankCheckValue(row("irai_tel"), TypeS.ZEN).ToString, x + 13, y + 4.6 + yoffset, 8, 3, _
+                            list.stringLT("TEL：" & BlankCheckValue(row("irai_tel"), TypeS.Str).ToString, x + 13, y + 4.6 + yoffset, 8, 3, _
                            0.3)
-                            list.stringLT("TEL：" & BlankCheckValue(row("irai_tel"), TypeS.ZEN).ToString, x + 13 + xoffset, y + 4.6 + yoffset, 8, 3, _
+                            list.stringLT("TEL：" & BlankCheckValue(row("irai_tel"), TypeS.Str).ToString, x + 13 + xoffset, y + 4.6 + yoffset, 8, 3, _
                            0.3)
                         End If
 
                         '依頼主住所
-                        tokui = BlankCheckValue(row("irai_add1"), TypeS.ZEN).ToString & vbCrLf & _
-                              BlankCheckValue(row("irai_add2"), TypeS.ZEN).ToString & vbCrLf & _
-                              BlankCheckValue(row("irai_name2"), TypeS.ZEN).ToString
+                        tokui = BlankCheckValue(row("irai_add1"), TypeS.Str).ToString & vbCrLf & _
+                              BlankCheckValue(row("irai_add2"), TypeS.Str).ToString & vbCrLf & _
+                              BlankCheckValue(row("irai_name2"), TypeS.Str).ToString
                         list.stringLT(tokui, x + 11.6, y + 4.9, 11, 4.5, 1)
                         list.stringLT(tokui, x + 11.6 + xoffset, y + 4.9, 11, 4.5, 1)
                         If mode748 Then
@@ -509,8 +509,8 @@ Public Class Cpt_A4_laser_747
 
                         '依頼主名前
                         tokui = ""
-                        tokui = BlankCheckValue(row("irai_name"), TypeS.ZEN).ToString
-                        Select Case BlankCheckValue(row("irai_keisyo"), TypeS.ZEN).ToString
+                        tokui = BlankCheckValue(row("irai_name"), TypeS.Str).ToString
+                        Select Case BlankCheckValue(row("irai_keisyo"), TypeS.Str).ToString
                             Case "001"
                                 tokui += "様"
                             Case "002"
@@ -532,21 +532,21 @@ Public Class Cpt_A4_laser_747
                     ' person's name with no honorific.
                     Case "2"
                         'coop設定：貸し出し可(自社番号に置き換え・差出人=届け先になる)
-                        list.stringLT("TEL：" & BlankCheckValue(row("company_tel"), TypeS.ZEN).ToString, x + 13, y + 4.6, 8, 3, _
+                        list.stringLT("TEL：" & BlankCheckValue(row("company_tel"), TypeS.Str).ToString, x + 13, y + 4.6, 8, 3, _
                        0.3)
-                        list.stringLT("TEL：" & BlankCheckValue(row("company_tel"), TypeS.ZEN).ToString, x + 13 + xoffset, y + 4.6, 8, 3, _
+                        list.stringLT("TEL：" & BlankCheckValue(row("company_tel"), TypeS.Str).ToString, x + 13 + xoffset, y + 4.6, 8, 3, _
                        0.3)
                         If mode748 Then
-                            list.stringLT("TEL：" & BlankCheckValue(row("company_tel"), TypeS.ZEN).ToString, x + 13, y + 4.6 + yoffset, 8, 3, _
+                            list.stringLT("TEL：" & BlankCheckValue(row("company_tel"), TypeS.Str).ToString, x + 13, y + 4.6 + yoffset, 8, 3, _
                            0.3)
-                            list.stringLT("TEL：" & BlankCheckValue(row("company_tel"), TypeS.ZEN).ToString, x + 13 + xoffset, y + 4.6 + yoffset, 8, 3, _
+                            list.stringLT("TEL：" & BlankCheckValue(row("company_tel"), TypeS.Str).ToString, x + 13 + xoffset, y + 4.6 + yoffset, 8, 3, _
                            0.3)
                         End If
 
                         '依頼主住所
-                        tokui = BlankCheckValue(row("company_add1"), TypeS.ZEN) + vbCrLf + _
-                              BlankCheckValue(row("company_add2"), TypeS.ZEN) + vbCrLf + _
-                              BlankCheckValue(row("company_name"), TypeS.ZEN)
+                        tokui = BlankCheckValue(row("company_add1"), TypeS.Str) + vbCrLf + _
+                              BlankCheckValue(row("company_add2"), TypeS.Str) + vbCrLf + _
+                              BlankCheckValue(row("company_name"), TypeS.Str)
                         list.stringLT(tokui, x + 11.6, y + 4.9, 11, 4.5, 1)
                         list.stringLT(tokui, x + 11.6 + xoffset, y + 4.9, 11, 4.5, 1)
                         If mode748 Then
@@ -555,7 +555,7 @@ Public Class Cpt_A4_laser_747
                         End If
 
                         '依頼主名前
-                        tokui = BlankCheckValue(row("daihyo_name"), TypeS.ZEN) + " "
+                        tokui = BlankCheckValue(row("daihyo_name"), TypeS.Str) + " "
                         list.stringLT(tokui, x + 11.6, y + 5.9, 12, 4.5, 0.4)
                         list.stringLT(tokui, x + 11.6 + xoffset, y + 5.9, 12, 4.5, 0.4)
                         If mode748 Then
@@ -564,20 +564,20 @@ Public Class Cpt_A4_laser_747
                         End If
                 End Select
             Else
-                list.stringLT("TEL：" & BlankCheckValue(row("irai_tel"), TypeS.ZEN).ToString, x + 13, y + 4.6, 8, 3, _
+                list.stringLT("TEL：" & BlankCheckValue(row("irai_tel"), TypeS.Str).ToString, x + 13, y + 4.6, 8, 3, _
                        0.3)
-                list.stringLT("TEL：" & BlankCheckValue(row("irai_tel"), TypeS.ZEN).ToString, x + 13 + xoffset, y + 4.6, 8, 3, _
+                list.stringLT("TEL：" & BlankCheckValue(row("irai_tel"), TypeS.Str).ToString, x + 13 + xoffset, y + 4.6, 8, 3, _
                        0.3)
                 If mode748 Then
-                    list.stringLT("TEL：" & BlankCheckValue(row("irai_tel"), TypeS.ZEN).ToString, x + 13, y + 4.6 + yoffset, 8, 3, _
+                    list.stringLT("TEL：" & BlankCheckValue(row("irai_tel"), TypeS.Str).ToString, x + 13, y + 4.6 + yoffset, 8, 3, _
                            0.3)
-                    list.stringLT("TEL：" & BlankCheckValue(row("irai_tel"), TypeS.ZEN).ToString, x + 13 + xoffset, y + 4.6 + yoffset, 8, 3, _
+                    list.stringLT("TEL：" & BlankCheckValue(row("irai_tel"), TypeS.Str).ToString, x + 13 + xoffset, y + 4.6 + yoffset, 8, 3, _
                            0.3)
                 End If
                 '依頼主住所
-                tokui = BlankCheckValue(row("irai_add1"), TypeS.ZEN) + vbCrLf + _
-                      BlankCheckValue(row("irai_add2"), TypeS.ZEN) + vbCrLf + _
-                      BlankCheckValue(row("irai_name2"), TypeS.ZEN)
+                tokui = BlankCheckValue(row("irai_add1"), TypeS.Str) + vbCrLf + _
+                      BlankCheckValue(row("irai_add2"), TypeS.Str) + vbCrLf + _
+                      BlankCheckValue(row("irai_name2"), TypeS.Str)
                 list.stringLT(tokui, x + 11.6, y + 4.9, 11, 4.5, 1)
                 list.stringLT(tokui, x + 11.6 + xoffset, y + 4.9, 11, 4.5, 1)
                 If mode748 Then
@@ -587,8 +587,8 @@ Public Class Cpt_A4_laser_747
 
                 '依頼主名前
                 tokui = ""
-                tokui = BlankCheckValue(row("irai_name"), TypeS.ZEN) + " "
-                Select Case BlankCheckValue(row("irai_keisyo"), TypeS.ZEN).ToString
+                tokui = BlankCheckValue(row("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(row("irai_keisyo"), TypeS.Str).ToString
                     Case "001"
                         tokui += "様"
                     Case "002"
@@ -613,15 +613,15 @@ Public Class Cpt_A4_laser_747
             If row("print_flg1").ToString = "1" Then
                 ' An item line is the name plus " × n" when the quantity is non-zero, so a
                 ' quantity of 3 gives "name × 3". A quantity of 0 or a blank shows the name alone.
-                tokui = BlankCheckValue(BlankCheckValue(row("syohin_name1"), TypeS.ZEN) & IIf(BlankCheckValue(row("Syohin_su1"), TypeS.NUM) = 0, "", " × " & BlankCheckValue(row("Syohin_su1"), TypeS.NUM).ToString), TypeS.ZEN)
+                tokui = BlankCheckValue(BlankCheckValue(row("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
             End If
 
             If row("print_flg2").ToString = "1" Then
-                tokui = tokui + vbCrLf + BlankCheckValue(BlankCheckValue(row("syohin_name2"), TypeS.ZEN) & IIf(BlankCheckValue(row("Syohin_su2"), TypeS.NUM) = 0, "", " × " & BlankCheckValue(row("Syohin_su2"), TypeS.NUM).ToString), TypeS.ZEN)
+                tokui = tokui + vbCrLf + BlankCheckValue(BlankCheckValue(row("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
             End If
 
             If row("print_flg3").ToString = "1" Then
-                tokui = tokui + vbCrLf + BlankCheckValue(BlankCheckValue(row("syohin_name3"), TypeS.ZEN) & IIf(BlankCheckValue(row("Syohin_su3"), TypeS.NUM) = 0, "", " × " & BlankCheckValue(row("Syohin_su3"), TypeS.NUM).ToString), TypeS.ZEN)
+                tokui = tokui + vbCrLf + BlankCheckValue(BlankCheckValue(row("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
             End If
             '2018/01変更前の左上商品区分が欠番のため削除（箱数へ移行）
 
@@ -633,10 +633,10 @@ Public Class Cpt_A4_laser_747
             End If
 
             '箱数
-            If BlankCheckValue(row("kogutisu"), TypeS.INT) > 0 Then
+            If BlankCheckValue(row("kogutisu"), TypeS.Num) > 0 Then
                 ' A count above 0 prints over two lines, the number and then 個口; 0 or less leaves
                 ' the box empty.
-                tokui = BlankCheckValue(row("kogutisu"), TypeS.INT).ToString + vbCrLf + "個口"
+                tokui = BlankCheckValue(row("kogutisu"), TypeS.Num).ToString + vbCrLf + "個口"
             Else
                 tokui = ""
             End If
@@ -759,10 +759,10 @@ Public Class Cpt_A4_laser_747
             ' Remarks come first and the noshi name goes on the next line; with remarks off, the
             ' noshi name still starts on the second line.
             If row("tekiyo_print_kbn").ToString = "1" Then
-                tokui += BlankCheckValue(row("tekiyo"), TypeS.ZEN)
+                tokui += BlankCheckValue(row("tekiyo"), TypeS.Str)
             End If
             If row("nosi_print_kbn").ToString = "1" Then
-                tokui = tokui + vbCrLf + BlankCheckValue(row("nosi"), TypeS.ZEN)
+                tokui = tokui + vbCrLf + BlankCheckValue(row("nosi"), TypeS.Str)
             End If
             list.stringLT(tokui, x + 12, y + 7.3, 8, 8, 0.5)
             list.stringLT(tokui, x + 12 + xoffset, y + 7.3, 8, 8, 0.5)
@@ -772,11 +772,11 @@ Public Class Cpt_A4_laser_747
             End If
 
             'プリズムサイズ
-            list.stringLT(BlankCheckValue(row("yprisize"), TypeS.ZEN).ToString, x + 12, y + 7.8, 13, 3, 0.75)
-            list.stringLT(BlankCheckValue(row("yprisize"), TypeS.ZEN).ToString, x + 12 + xoffset, y + 7.8, 13, 3, 0.75)
+            list.stringLT(BlankCheckValue(row("yprisize"), TypeS.Str).ToString, x + 12, y + 7.8, 13, 3, 0.75)
+            list.stringLT(BlankCheckValue(row("yprisize"), TypeS.Str).ToString, x + 12 + xoffset, y + 7.8, 13, 3, 0.75)
             If mode748 Then
-                list.stringLT(BlankCheckValue(row("yprisize"), TypeS.ZEN).ToString, x + 12, y + 7.8 + yoffset, 13, 3, 0.75)
-                list.stringLT(BlankCheckValue(row("yprisize"), TypeS.ZEN).ToString, x + 12 + xoffset, y + 7.8 + yoffset, 13, 3, 0.75)
+                list.stringLT(BlankCheckValue(row("yprisize"), TypeS.Str).ToString, x + 12, y + 7.8 + yoffset, 13, 3, 0.75)
+                list.stringLT(BlankCheckValue(row("yprisize"), TypeS.Str).ToString, x + 12 + xoffset, y + 7.8 + yoffset, 13, 3, 0.75)
             End If
 
             '伝票番号
@@ -784,7 +784,7 @@ Public Class Cpt_A4_laser_747
             ' Denno 1234 with sort_no 2 gives "受付番号:1234-2".
             tokui = "受付番号:" + row("Denno").ToString + "-" + row("sort_no").ToString
             '送り状番号
-            If BlankCheckValue(row("ukeno_print_kbn"), TypeS.ZEN).ToString = "1" Then
+            If BlankCheckValue(row("ukeno_print_kbn"), TypeS.Str).ToString = "1" Then
                 list.stringLT(tokui, x + 16.5, y + 5, 12, 4, 0.4)
                 list.stringLT(tokui, x + 16.5 + xoffset, y + 5, 12, 4, 0.4)
             End If
@@ -808,7 +808,7 @@ Public Class Cpt_A4_laser_747
             'バーコード位置用文字列作成 64ml
             Dim skts As String
             ' An empty siwake_cd skips both the sorting barcode and the grouped code text below.
-            If BlankCheckValue(row("siwake_cd").ToString, TypeS.ZEN) = "" Then
+            If BlankCheckValue(row("siwake_cd").ToString, TypeS.Str) = "" Then
                 skts = ""
             Else
                 skts = row("siwake_cd").ToString
@@ -845,7 +845,7 @@ Public Class Cpt_A4_laser_747
             End If
 
             '仕訳コードの表示
-            If BlankCheckValue(row("siwake_cd").ToString, TypeS.ZEN) = "" Then
+            If BlankCheckValue(row("siwake_cd").ToString, TypeS.Str) = "" Then
                 skts = ""
             Else
                 skts = row("siwake_cd").ToString
@@ -896,8 +896,8 @@ Public Class Cpt_A4_laser_747
             d = ""
             ' The branch code prints only when all four kok parts are non-empty. The customer-code
             ' QR block reuses d under the same condition, so keep the two tests identical.
-            If BlankCheckValue(row("kok1"), TypeS.ZEN).ToString <> "" And BlankCheckValue(row("kok2"), TypeS.ZEN).ToString <> "" And BlankCheckValue(row("kok3"), TypeS.ZEN).ToString <> "" And BlankCheckValue(row("kok4"), TypeS.ZEN).ToString <> "" Then
-                d = BlankCheckValue(row("kok1"), TypeS.ZEN).ToString & "-" & BlankCheckValue(row("kok2"), TypeS.ZEN).ToString & "-" & BlankCheckValue(row("kok3"), TypeS.ZEN).ToString & "-" & BlankCheckValue(row("kok4"), TypeS.ZEN).ToString
+            If BlankCheckValue(row("kok1"), TypeS.Str).ToString <> "" And BlankCheckValue(row("kok2"), TypeS.Str).ToString <> "" And BlankCheckValue(row("kok3"), TypeS.Str).ToString <> "" And BlankCheckValue(row("kok4"), TypeS.Str).ToString <> "" Then
+                d = BlankCheckValue(row("kok1"), TypeS.Str).ToString & "-" & BlankCheckValue(row("kok2"), TypeS.Str).ToString & "-" & BlankCheckValue(row("kok3"), TypeS.Str).ToString & "-" & BlankCheckValue(row("kok4"), TypeS.Str).ToString
                 list.stringLT(d, x + 13.7, y + 9, 6.5, 5, 0.2)
                 If mode748 Then
                     list.stringLT(d, x + 13.7, y + 9 + yoffset, 6.5, 5, 0.2)
@@ -926,7 +926,7 @@ Public Class Cpt_A4_laser_747
                 '送り状番号
                 tokui = ""
                 tokui = "受付番号:" + row("Denno").ToString + "-" + row("sort_no").ToString
-                If BlankCheckValue(row("ukeno_print_kbn"), TypeS.ZEN).ToString = "1" Then
+                If BlankCheckValue(row("ukeno_print_kbn"), TypeS.Str).ToString = "1" Then
                     list.stringLT(tokui, x + 1.3, y + 11.85, 12, 4, 0.4)
                 End If
                 If mode748 Then
@@ -934,10 +934,10 @@ Public Class Cpt_A4_laser_747
                 End If
                 '届け先郵便番号
                 tokui = ""
-                tokui = Mid(BlankCheckValue(row("todoke_zip"), TypeS.ZEN), 1, 3) & "-" & _
-                     Mid(BlankCheckValue(row("todoke_zip"), TypeS.ZEN), 4)
+                tokui = Mid(BlankCheckValue(row("todoke_zip"), TypeS.Str), 1, 3) & "-" & _
+                     Mid(BlankCheckValue(row("todoke_zip"), TypeS.Str), 4)
 
-                tokui += "　TEL：" & BlankCheckValue(row("todoke_tel"), TypeS.ZEN).ToString
+                tokui += "　TEL：" & BlankCheckValue(row("todoke_tel"), TypeS.Str).ToString
                 list.stringLT(tokui, x + 11.2, y + 10.4, 6.5, 4.2, 0.3)
                 list.stringLT(tokui, x + 11.2 + xoffset + 0.5, y + 10.4 - 0.2, 6.5, 4.2, 0.3)
                 If mode748 Then
@@ -946,11 +946,11 @@ Public Class Cpt_A4_laser_747
                 End If
                 '届け先住所
                 tokui = ""
-                tokui = BlankCheckValue(row("todoke_add1"), TypeS.ZEN) + vbCrLf + _
-                         BlankCheckValue(row("todoke_add2"), TypeS.ZEN) + vbCrLf + _
-                         BlankCheckValue(row("todoke_name2"), TypeS.ZEN) + vbCrLf + _
-                         BlankCheckValue(row("todoke_name"), TypeS.ZEN) + " "
-                Select Case BlankCheckValue(row("todoke_keisyo"), TypeS.ZEN)
+                tokui = BlankCheckValue(row("todoke_add1"), TypeS.Str) + vbCrLf + _
+                         BlankCheckValue(row("todoke_add2"), TypeS.Str) + vbCrLf + _
+                         BlankCheckValue(row("todoke_name2"), TypeS.Str) + vbCrLf + _
+                         BlankCheckValue(row("todoke_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(row("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         tokui += "様"
                     Case "002"
@@ -971,20 +971,20 @@ Public Class Cpt_A4_laser_747
                 If row("irai_id").ToString = row("todoke_id").ToString Then
                     Select Case row("irai_print_kbn").ToString
                         Case "1"
-                            tokui = Mid(BlankCheckValue(row("irai_zip"), TypeS.ZEN), 1, 3) & "-" & _
-                                Mid(BlankCheckValue(row("irai_zip"), TypeS.ZEN), 4)
-                            tokui += "　TEL：" & BlankCheckValue(row("irai_tel"), TypeS.ZEN).ToString
+                            tokui = Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 1, 3) & "-" & _
+                                Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 4)
+                            tokui += "　TEL：" & BlankCheckValue(row("irai_tel"), TypeS.Str).ToString
                         Case "2"
                             'coop設定：貸し出し可(自社番号に置き換え・差出人=届け先になる
-                            tokui = Mid(BlankCheckValue(row("company_zip"), TypeS.ZEN), 1, 3) & "-" & _
-                               Mid(BlankCheckValue(row("company_zip"), TypeS.ZEN), 4)
+                            tokui = Mid(BlankCheckValue(row("company_zip"), TypeS.Str), 1, 3) & "-" & _
+                               Mid(BlankCheckValue(row("company_zip"), TypeS.Str), 4)
 
-                            tokui += "　TEL：" & BlankCheckValue(row("company_tel"), TypeS.ZEN).ToString
+                            tokui += "　TEL：" & BlankCheckValue(row("company_tel"), TypeS.Str).ToString
                     End Select
                 Else
-                    tokui = Mid(BlankCheckValue(row("irai_zip"), TypeS.ZEN), 1, 3) & "-" & _
-                      Mid(BlankCheckValue(row("irai_zip"), TypeS.ZEN), 4)
-                    tokui += "　TEL：" & BlankCheckValue(row("irai_tel"), TypeS.ZEN).ToString
+                    tokui = Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 1, 3) & "-" & _
+                      Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 4)
+                    tokui += "　TEL：" & BlankCheckValue(row("irai_tel"), TypeS.Str).ToString
                 End If
                 list.stringLT(tokui, x + 15.9, y + 10.4, 6.5, 4.2, 0.3)
                 list.stringLT(tokui, x + 15.9 + xoffset + 0.6, y + 10.4 - 0.2, 6.5, 4.2, 0.3)
@@ -997,11 +997,11 @@ Public Class Cpt_A4_laser_747
                 If row("irai_id").ToString = row("todoke_id").ToString Then
                     Select Case row("irai_print_kbn").ToString
                         Case "1"
-                            tokui = BlankCheckValue(row("irai_add1"), TypeS.ZEN).ToString & vbCrLf & _
-                                BlankCheckValue(row("irai_add2"), TypeS.ZEN).ToString & vbCrLf & _
-                                BlankCheckValue(row("irai_name2"), TypeS.ZEN).ToString & vbCrLf & _
-                                BlankCheckValue(row("irai_name"), TypeS.ZEN).ToString & " "
-                            Select Case BlankCheckValue(row("irai_keisyo"), TypeS.ZEN).ToString
+                            tokui = BlankCheckValue(row("irai_add1"), TypeS.Str).ToString & vbCrLf & _
+                                BlankCheckValue(row("irai_add2"), TypeS.Str).ToString & vbCrLf & _
+                                BlankCheckValue(row("irai_name2"), TypeS.Str).ToString & vbCrLf & _
+                                BlankCheckValue(row("irai_name"), TypeS.Str).ToString & " "
+                            Select Case BlankCheckValue(row("irai_keisyo"), TypeS.Str).ToString
                                 Case "001"
                                     tokui += "様"
                                 Case "002"
@@ -1019,10 +1019,10 @@ Public Class Cpt_A4_laser_747
                             End If
                         Case "2"
                             'coop設定：貸し出し可(自社番号に置き換え・差出人=届け先になる
-                            tokui = BlankCheckValue(row("company_add1"), TypeS.ZEN) + vbCrLf + _
-                                    BlankCheckValue(row("company_add2"), TypeS.ZEN) + vbCrLf + _
-                                    BlankCheckValue(row("company_name"), TypeS.ZEN) + vbCrLf + _
-                                    BlankCheckValue(row("daihyo_name"), TypeS.ZEN) + " "
+                            tokui = BlankCheckValue(row("company_add1"), TypeS.Str) + vbCrLf + _
+                                    BlankCheckValue(row("company_add2"), TypeS.Str) + vbCrLf + _
+                                    BlankCheckValue(row("company_name"), TypeS.Str) + vbCrLf + _
+                                    BlankCheckValue(row("daihyo_name"), TypeS.Str) + " "
                             list.stringLT(tokui, x + 15.9, y + 10.7, 6.5, 4.2, 1)
                             list.stringLT(tokui, x + 15.9 + xoffset + 0.6, y + 10.7 - 0.2, 6.5, 3.8, 1)
                             If mode748 Then
@@ -1031,11 +1031,11 @@ Public Class Cpt_A4_laser_747
                             End If
                     End Select
                 Else
-                    tokui = BlankCheckValue(row("irai_add1"), TypeS.ZEN) + vbCrLf + _
-                                BlankCheckValue(row("irai_add2"), TypeS.ZEN) + vbCrLf + _
-                                BlankCheckValue(row("irai_name2"), TypeS.ZEN) + vbCrLf + _
-                                BlankCheckValue(row("irai_name"), TypeS.ZEN) + " "
-                    Select Case BlankCheckValue(row("irai_keisyo"), TypeS.ZEN).ToString
+                    tokui = BlankCheckValue(row("irai_add1"), TypeS.Str) + vbCrLf + _
+                                BlankCheckValue(row("irai_add2"), TypeS.Str) + vbCrLf + _
+                                BlankCheckValue(row("irai_name2"), TypeS.Str) + vbCrLf + _
+                                BlankCheckValue(row("irai_name"), TypeS.Str) + " "
+                    Select Case BlankCheckValue(row("irai_keisyo"), TypeS.Str).ToString
                         Case "001"
                             tokui += "様"
                         Case "002"
@@ -1098,15 +1098,15 @@ Public Class Cpt_A4_laser_747
                 '商品名
                 tokui = ""
                 If row("print_flg1").ToString = "1" Then
-                    tokui = BlankCheckValue(BlankCheckValue(row("syohin_name1"), TypeS.ZEN) & IIf(BlankCheckValue(row("Syohin_su1"), TypeS.NUM) = 0, "", " × " & BlankCheckValue(row("Syohin_su1"), TypeS.NUM).ToString), TypeS.ZEN)
+                    tokui = BlankCheckValue(BlankCheckValue(row("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                 End If
 
                 If row("print_flg2").ToString = "1" Then
-                    tokui = tokui + vbCrLf + BlankCheckValue(BlankCheckValue(row("syohin_name2"), TypeS.ZEN) & IIf(BlankCheckValue(row("Syohin_su2"), TypeS.NUM) = 0, "", " × " & BlankCheckValue(row("Syohin_su2"), TypeS.NUM).ToString), TypeS.ZEN)
+                    tokui = tokui + vbCrLf + BlankCheckValue(BlankCheckValue(row("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                 End If
 
                 If row("print_flg3").ToString = "1" Then
-                    tokui = tokui + vbCrLf + BlankCheckValue(BlankCheckValue(row("syohin_name3"), TypeS.ZEN) & IIf(BlankCheckValue(row("Syohin_su3"), TypeS.NUM) = 0, "", " × " & BlankCheckValue(row("Syohin_su3"), TypeS.NUM).ToString), TypeS.ZEN)
+                    tokui = tokui + vbCrLf + BlankCheckValue(BlankCheckValue(row("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                 End If
                 list.stringLT(tokui, x + 1.5, y + 12.3, 11, 6.9, 0.7)
                 If mode748 Then
@@ -1150,8 +1150,8 @@ Public Class Cpt_A4_laser_747
             ' d was built at the branch-code step under this same four-part condition, so here it
             ' holds the dashed code. The QR payload joins the parts without dashes: kok1 to kok4
             ' of "1", "2", "3" and "4" give "CCH:01;CID:1234;CPD::".
-            If BlankCheckValue(row("kok1"), TypeS.ZEN).ToString <> "" And BlankCheckValue(row("kok2"), TypeS.ZEN).ToString <> "" And BlankCheckValue(row("kok3"), TypeS.ZEN).ToString <> "" And BlankCheckValue(row("kok4"), TypeS.ZEN).ToString <> "" Then
-                ykyu = "CCH:01;CID:" & BlankCheckValue(row("kok1"), TypeS.ZEN).ToString & BlankCheckValue(row("kok2"), TypeS.ZEN).ToString & BlankCheckValue(row("kok3"), TypeS.ZEN).ToString & BlankCheckValue(row("kok4"), TypeS.ZEN).ToString & ";CPD::"
+            If BlankCheckValue(row("kok1"), TypeS.Str).ToString <> "" And BlankCheckValue(row("kok2"), TypeS.Str).ToString <> "" And BlankCheckValue(row("kok3"), TypeS.Str).ToString <> "" And BlankCheckValue(row("kok4"), TypeS.Str).ToString <> "" Then
+                ykyu = "CCH:01;CID:" & BlankCheckValue(row("kok1"), TypeS.Str).ToString & BlankCheckValue(row("kok2"), TypeS.Str).ToString & BlankCheckValue(row("kok3"), TypeS.Str).ToString & BlankCheckValue(row("kok4"), TypeS.Str).ToString & ";CPD::"
                 list.stringLT(d, x + 15, y + 14.3, 6, 4, 0.2)
                 If mode748 Then
                     list.stringLT(d, x + 15, y + 14.3 + yoffset, 6, 4, 0.2)
@@ -1234,11 +1234,11 @@ Public Class Cpt_A4_laser_747
                 Case "1"    '冷蔵
                     ' daibiki_amount must be non-null here. Unlike the drawn amount above, this
                     ' conversion is outside any Try.
-                    ypriqr.Value = cls_ypri.CreateQrString(row("toiawase").ToString, BlankCheckValue(row("todoke_zip"), TypeS.ZEN), YPRI_TARGET_DATE, YPRI_TIMECODE, False, True, True, Convert.ToInt64(row("daibiki_amount")).ToString, tax_str)
+                    ypriqr.Value = cls_ypri.CreateQrString(row("toiawase").ToString, BlankCheckValue(row("todoke_zip"), TypeS.Str), YPRI_TARGET_DATE, YPRI_TIMECODE, False, True, True, Convert.ToInt64(row("daibiki_amount")).ToString, tax_str)
                 Case "2"    '冷凍
-                    ypriqr.Value = cls_ypri.CreateQrString(row("toiawase").ToString, BlankCheckValue(row("todoke_zip"), TypeS.ZEN), YPRI_TARGET_DATE, YPRI_TIMECODE, True, False, True, Convert.ToInt64(row("daibiki_amount")).ToString, tax_str)
+                    ypriqr.Value = cls_ypri.CreateQrString(row("toiawase").ToString, BlankCheckValue(row("todoke_zip"), TypeS.Str), YPRI_TARGET_DATE, YPRI_TIMECODE, True, False, True, Convert.ToInt64(row("daibiki_amount")).ToString, tax_str)
                 Case Else   '常温
-                    ypriqr.Value = cls_ypri.CreateQrString(row("toiawase").ToString, BlankCheckValue(row("todoke_zip"), TypeS.ZEN), YPRI_TARGET_DATE, YPRI_TIMECODE, False, False, True, Convert.ToInt64(row("daibiki_amount")).ToString, tax_str)
+                    ypriqr.Value = cls_ypri.CreateQrString(row("toiawase").ToString, BlankCheckValue(row("todoke_zip"), TypeS.Str), YPRI_TARGET_DATE, YPRI_TIMECODE, False, False, True, Convert.ToInt64(row("daibiki_amount")).ToString, tax_str)
             End Select
             Dim img2 As Image = ypriqr.CreateMetafile
             ' With zero margins the acceptance QR sits at 163 mm across and 121 mm down, and with

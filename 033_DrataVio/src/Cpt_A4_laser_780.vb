@@ -290,9 +290,9 @@ Public Class Cpt_A4_laser_780
             Dim ls_toiawase As String
             Dim ls_siwake_cd As String
 
-            ls_toiawase = BlankCheckValue(DR.Item("toiawase"), TypeS.ConStr)
+            ls_toiawase = BlankCheckValue(DR.Item("toiawase"), TypeS.Str)
 
-            If BlankCheckValue(DR.Item("siwake_cd").ToString, TypeS.ConStr) = "" Then
+            If BlankCheckValue(DR.Item("siwake_cd").ToString, TypeS.Str) = "" Then
                 ls_siwake_cd = ""
             Else
                 ls_siwake_cd = DR.Item("siwake_cd").ToString
@@ -333,15 +333,15 @@ Public Class Cpt_A4_laser_780
             objList.setbrushColor(System.Drawing.Brushes.DarkGray)
             objList.wakufillText("お届け先", System.Drawing.Brushes.White, il_retu + 0.6, il_gyo + 2.64, 1.2, 0.4, 7)
 
-            ls_moji = Mid(BlankCheckValue(DR.Item("todoke_zip"), TypeS.ConStr), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("todoke_zip"), TypeS.ConStr), 4)
+            ls_moji = Mid(BlankCheckValue(DR.Item("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("todoke_zip"), TypeS.Str), 4)
             objList.stringLT(ls_moji, il_retu + 1.91, il_gyo + 2.65, 8, 5.69, 0.3)
 
-            ls_moji = BlankCheckValue(DR.Item("todoke_add1"), TypeS.ConStr).ToString & vbCrLf & BlankCheckValue(DR.Item("todoke_add2"), TypeS.ConStr).ToString
-            ls_moji &= vbCrLf & BlankCheckValue(DR.Item("todoke_name2"), TypeS.ConStr).ToString & vbCrLf & BlankCheckValue(DR.Item("todoke_name"), TypeS.ConStr).ToString & " "
+            ls_moji = BlankCheckValue(DR.Item("todoke_add1"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(DR.Item("todoke_add2"), TypeS.Str).ToString
+            ls_moji &= vbCrLf & BlankCheckValue(DR.Item("todoke_name2"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(DR.Item("todoke_name"), TypeS.Str).ToString & " "
 
             ' "002" adds "御中" and "003" adds "先生". Every other code, including an empty one, falls
             ' back to "様".
-            Select Case BlankCheckValue(DR.Item("todoke_keisyo"), TypeS.ConStr)
+            Select Case BlankCheckValue(DR.Item("todoke_keisyo"), TypeS.Str)
                 Case "001"      '敬称 様・御中
                     ls_moji &= "様"
                 Case "002"      '敬称 様・御中
@@ -352,17 +352,17 @@ Public Class Cpt_A4_laser_780
                     ls_moji &= "様"
             End Select
 
-            ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("todoke_tel"), TypeS.ConStr).ToString
+            ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("todoke_tel"), TypeS.Str).ToString
 
             ' "0" hides the customer number. Any other value, including an empty one, prints "№"
             ' and the ID.
-            Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.ConStr).ToString
+            Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.Str).ToString
                 Case "0"
                     ls_moji &= ""
                 Case "1"
-                    ls_moji &= "  №" & BlankCheckValue(DR.Item("todoke_id"), TypeS.ConStr).ToString
+                    ls_moji &= "  №" & BlankCheckValue(DR.Item("todoke_id"), TypeS.Str).ToString
                 Case Else
-                    ls_moji &= "  №" & BlankCheckValue(DR.Item("todoke_id"), TypeS.ConStr).ToString
+                    ls_moji &= "  №" & BlankCheckValue(DR.Item("todoke_id"), TypeS.Str).ToString
             End Select
 
             objList.stringLT(ls_moji, il_retu + 0.61, il_gyo + 3.01, 9, 7.01, 2.2)
@@ -378,13 +378,13 @@ Public Class Cpt_A4_laser_780
             If DR.Item("irai_id").ToString = DR.Item("todoke_id").ToString Then
                 Select Case DR.Item("irai_print_kbn").ToString
                     Case "1"
-                        ls_moji = Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.ConStr).ToString, 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("irai_zip").ToString, TypeS.ConStr), 4)
+                        ls_moji = Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.Str).ToString, 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("irai_zip").ToString, TypeS.Str), 4)
                     Case "2"
-                        ls_moji = Mid(BlankCheckValue(DR.Item("company_zip"), TypeS.ConStr).ToString, 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("company_zip").ToString, TypeS.ConStr), 4)
+                        ls_moji = Mid(BlankCheckValue(DR.Item("company_zip"), TypeS.Str).ToString, 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("company_zip").ToString, TypeS.Str), 4)
                 End Select
 
             Else
-                ls_moji = Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.ConStr).ToString, 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.ConStr).ToString, 4)
+                ls_moji = Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.Str).ToString, 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.Str).ToString, 4)
             End If
 
             objList.stringLC(ls_moji, il_retu + 1.91, il_gyo + 5.22, 8, 5.69, 0.3)
@@ -393,10 +393,10 @@ Public Class Cpt_A4_laser_780
             If DR.Item("irai_id").ToString = DR.Item("todoke_id").ToString Then
                 Select Case DR.Item("irai_print_kbn").ToString
                     Case "1"
-                        ls_moji = BlankCheckValue(DR.Item("irai_add1"), TypeS.ConStr).ToString & vbCrLf & BlankCheckValue(DR.Item("irai_add2"), TypeS.ConStr).ToString
-                        ls_moji &= vbCrLf & BlankCheckValue(DR.Item("irai_name2"), TypeS.ConStr).ToString & vbCrLf & BlankCheckValue(DR.Item("irai_name"), TypeS.ConStr).ToString & " "
+                        ls_moji = BlankCheckValue(DR.Item("irai_add1"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(DR.Item("irai_add2"), TypeS.Str).ToString
+                        ls_moji &= vbCrLf & BlankCheckValue(DR.Item("irai_name2"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(DR.Item("irai_name"), TypeS.Str).ToString & " "
 
-                        Select Case BlankCheckValue(DR.Item("irai_keisyo"), TypeS.ConStr).ToString
+                        Select Case BlankCheckValue(DR.Item("irai_keisyo"), TypeS.Str).ToString
                             Case "001"      '敬称 様・御中
                                 ls_moji &= "様"
                             Case "002"      '敬称 様・御中
@@ -407,29 +407,29 @@ Public Class Cpt_A4_laser_780
                                 ls_moji &= "様"
                         End Select
 
-                        ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("irai_tel"), TypeS.ConStr).ToString
+                        ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("irai_tel"), TypeS.Str).ToString
 
-                        Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.ConStr).ToString
+                        Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.Str).ToString
                             Case "0"
                                 ls_moji &= ""
                             Case "1"
-                                ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.ConStr).ToString
+                                ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.Str).ToString
                             Case Else
-                                ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.ConStr).ToString
+                                ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.Str).ToString
                         End Select
 
                     ' In this case the company address, company name, daihyo_name and company
                     ' telephone replace the requester block.
                     Case "2"
-                        ls_moji = BlankCheckValue(DR.Item("company_add1"), TypeS.ConStr).ToString & vbCrLf & BlankCheckValue(DR.Item("company_add2"), TypeS.ConStr).ToString
-                        ls_moji &= BlankCheckValue(DR.Item("company_name"), TypeS.ConStr).ToString & vbCrLf & BlankCheckValue(DR.Item("daihyo_name"), TypeS.ConStr).ToString & " "
-                        ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("company_tel"), TypeS.ConStr).ToString
+                        ls_moji = BlankCheckValue(DR.Item("company_add1"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(DR.Item("company_add2"), TypeS.Str).ToString
+                        ls_moji &= BlankCheckValue(DR.Item("company_name"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(DR.Item("daihyo_name"), TypeS.Str).ToString & " "
+                        ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("company_tel"), TypeS.Str).ToString
 
                 End Select
             Else
-                ls_moji = BlankCheckValue(DR.Item("irai_add1"), TypeS.ConStr).ToString & vbCrLf & BlankCheckValue(DR.Item("irai_add2"), TypeS.ConStr).ToString
-                ls_moji &= vbCrLf & BlankCheckValue(DR.Item("irai_name2"), TypeS.ConStr).ToString & vbCrLf & BlankCheckValue(DR.Item("irai_name"), TypeS.ConStr).ToString & " "
-                Select Case BlankCheckValue(DR.Item("irai_keisyo"), TypeS.ConStr).ToString
+                ls_moji = BlankCheckValue(DR.Item("irai_add1"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(DR.Item("irai_add2"), TypeS.Str).ToString
+                ls_moji &= vbCrLf & BlankCheckValue(DR.Item("irai_name2"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(DR.Item("irai_name"), TypeS.Str).ToString & " "
+                Select Case BlankCheckValue(DR.Item("irai_keisyo"), TypeS.Str).ToString
                     Case "001"      '敬称 様・御中
                         ls_moji &= "様"
                     Case "002"      '敬称 様・御中
@@ -440,15 +440,15 @@ Public Class Cpt_A4_laser_780
                         ls_moji &= "様"
                 End Select
 
-                ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("irai_tel"), TypeS.ConStr).ToString
+                ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("irai_tel"), TypeS.Str).ToString
 
-                Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.ConStr).ToString
+                Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.Str).ToString
                     Case "0"
                         ls_moji &= ""
                     Case "1"
-                        ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.ConStr).ToString
+                        ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.Str).ToString
                     Case Else
-                        ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.ConStr).ToString
+                        ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.Str).ToString
                 End Select
             End If
 
@@ -459,25 +459,25 @@ Public Class Cpt_A4_laser_780
 
             ls_moji = ""
             ' Syohin_su of 0 drops the " × n" suffix. IIf evaluates both branches every time.
-            If DR.Item("print_flg1").ToString = "1" Then ls_moji = BlankCheckValue(BlankCheckValue(DR.Item("syohin_name1"), TypeS.ConStr) & IIf(BlankCheckValue(DR.Item("Syohin_su1"), TypeS.StrS) = 0, "", " × " & BlankCheckValue(DR.Item("Syohin_su1"), TypeS.StrS).ToString), TypeS.ConStr)
-            If DR.Item("print_flg2").ToString = "1" Then ls_moji = ls_moji + vbCrLf + BlankCheckValue(BlankCheckValue(DR.Item("syohin_name2"), TypeS.ConStr) & IIf(BlankCheckValue(DR.Item("Syohin_su2"), TypeS.StrS) = 0, "", " × " & BlankCheckValue(DR.Item("Syohin_su2"), TypeS.StrS).ToString), TypeS.ConStr)
-            If DR.Item("print_flg3").ToString = "1" Then ls_moji = ls_moji + vbCrLf + BlankCheckValue(BlankCheckValue(DR.Item("syohin_name3"), TypeS.ConStr) & IIf(BlankCheckValue(DR.Item("Syohin_su3"), TypeS.StrS) = 0, "", " × " & BlankCheckValue(DR.Item("Syohin_su3"), TypeS.StrS).ToString), TypeS.ConStr)
+            If DR.Item("print_flg1").ToString = "1" Then ls_moji = BlankCheckValue(BlankCheckValue(DR.Item("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(DR.Item("Syohin_su1"), TypeS.Str) = 0, "", " × " & BlankCheckValue(DR.Item("Syohin_su1"), TypeS.Str).ToString), TypeS.Str)
+            If DR.Item("print_flg2").ToString = "1" Then ls_moji = ls_moji + vbCrLf + BlankCheckValue(BlankCheckValue(DR.Item("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(DR.Item("Syohin_su2"), TypeS.Str) = 0, "", " × " & BlankCheckValue(DR.Item("Syohin_su2"), TypeS.Str).ToString), TypeS.Str)
+            If DR.Item("print_flg3").ToString = "1" Then ls_moji = ls_moji + vbCrLf + BlankCheckValue(BlankCheckValue(DR.Item("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(DR.Item("Syohin_su3"), TypeS.Str) = 0, "", " × " & BlankCheckValue(DR.Item("Syohin_su3"), TypeS.Str).ToString), TypeS.Str)
 
             objList.stringLT(ls_moji, il_retu + 0.61, il_gyo + 7.6, 9, 7.01, 1)
 
             If DR.Item("ukedt_print_kbn").ToString = "1" Then
                 ' Month and day are padded to two characters with spaces, so 3 prints as " 3".
                 ' This keeps single digits aligned in the boxes.
-                objList.stringCC(BlankCheckValue(DR.Item("ukedt_mm"), TypeS.ConStr).ToString().PadLeft(2, " "), il_retu + 5.3, il_gyo + 9, 2.2, 0.5, 10)
-                objList.stringCC(BlankCheckValue(DR.Item("ukedt_dd"), TypeS.ConStr).ToString().PadLeft(2, " "), il_retu + 6.2, il_gyo + 9, 2.2, 0.5, 10)
+                objList.stringCC(BlankCheckValue(DR.Item("ukedt_mm"), TypeS.Str).ToString().PadLeft(2, " "), il_retu + 5.3, il_gyo + 9, 2.2, 0.5, 10)
+                objList.stringCC(BlankCheckValue(DR.Item("ukedt_dd"), TypeS.Str).ToString().PadLeft(2, " "), il_retu + 6.2, il_gyo + 9, 2.2, 0.5, 10)
             End If
 
-            If BlankCheckValue(DR.Item("ukeno_print_kbn"), TypeS.ConStr).ToString = "1" Then
+            If BlankCheckValue(DR.Item("ukeno_print_kbn"), TypeS.Str).ToString = "1" Then
                 objList.stringRC("受付番号:" & DR.Item("Denno").ToString & "-" & DR.Item("sort_no").ToString, il_retu + 3.3, il_gyo + 8.7, 4.2, 0.3, 8)
             End If
 
-            If BlankCheckValue(DR.Item("haso_print_kbn"), TypeS.ConStr).ToString = "1" Then
-                objList.stringLT("発送元：" & BlankCheckValue(DR.Item("company_name"), TypeS.ConStr).ToString & vbCrLf & BlankCheckValue(DR.Item("daihyo_name"), TypeS.ConStr).ToString & vbCrLf & "Tel " & BlankCheckValue(DR.Item("company_tel"), TypeS.ConStr).ToString, il_retu + 0.6, il_gyo + 8.7, 9, 4, 0.7)
+            If BlankCheckValue(DR.Item("haso_print_kbn"), TypeS.Str).ToString = "1" Then
+                objList.stringLT("発送元：" & BlankCheckValue(DR.Item("company_name"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(DR.Item("daihyo_name"), TypeS.Str).ToString & vbCrLf & "Tel " & BlankCheckValue(DR.Item("company_tel"), TypeS.Str).ToString, il_retu + 0.6, il_gyo + 8.7, 9, 4, 0.7)
             End If
 
             ' The date is printed only when both the flag is "1" and kibo_dt is not null.
@@ -545,8 +545,8 @@ Public Class Cpt_A4_laser_780
             End Select
             ' Cool goods get their marker, and the tekiyo text is appended to it on the same line.
             ' The noshi text goes on its own line below.
-            If DR.Item("tekiyo_print_kbn").ToString = "1" Then ls_moji += BlankCheckValue(DR.Item("tekiyo"), TypeS.ConStr)
-            If DR.Item("nosi_print_kbn").ToString = "1" Then ls_moji = ls_moji + vbCrLf + BlankCheckValue(DR.Item("nosi"), TypeS.ConStr)
+            If DR.Item("tekiyo_print_kbn").ToString = "1" Then ls_moji += BlankCheckValue(DR.Item("tekiyo"), TypeS.Str)
+            If DR.Item("nosi_print_kbn").ToString = "1" Then ls_moji = ls_moji + vbCrLf + BlankCheckValue(DR.Item("nosi"), TypeS.Str)
 
             objList.stringLT(ls_moji, il_retu + 4.21, il_gyo + 10.01, 7, 3.4, 1)
 
@@ -561,14 +561,14 @@ Public Class Cpt_A4_laser_780
             objList.wakufillText("お届け先", System.Drawing.Brushes.White, il_retu + 8.41, il_gyo + 2.31, 1.2, 0.3, 6)
 
             ls_moji = ""
-            ls_moji = Mid(BlankCheckValue(DR.Item("todoke_zip"), TypeS.ConStr), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("todoke_zip"), TypeS.ConStr), 4)
+            ls_moji = Mid(BlankCheckValue(DR.Item("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("todoke_zip"), TypeS.Str), 4)
 
             objList.stringLT(ls_moji, il_retu + 9.7, il_gyo + 2.31, 7, 5.08, 0.25)
 
             ls_moji = ""
-            ls_moji = BlankCheckValue(DR.Item("todoke_add1"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("todoke_add2"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("todoke_name2"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("todoke_name"), TypeS.ConStr) + " "
+            ls_moji = BlankCheckValue(DR.Item("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("todoke_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("todoke_name2"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("todoke_name"), TypeS.Str) + " "
 
-            Select Case BlankCheckValue(DR.Item("todoke_keisyo"), TypeS.ConStr).ToString
+            Select Case BlankCheckValue(DR.Item("todoke_keisyo"), TypeS.Str).ToString
                 Case "001"      '敬称 様・御中
                     ls_moji &= "様"
                 Case "002"      '敬称 様・御中
@@ -579,15 +579,15 @@ Public Class Cpt_A4_laser_780
                     ls_moji &= "様"
             End Select
 
-            ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("todoke_tel"), TypeS.ConStr).ToString
+            ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("todoke_tel"), TypeS.Str).ToString
 
-            Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.ConStr).ToString
+            Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.Str).ToString
                 Case "0"
                     ls_moji &= ""
                 Case "1"
-                    ls_moji &= "  №" & BlankCheckValue(DR.Item("todoke_id"), TypeS.ConStr).ToString
+                    ls_moji &= "  №" & BlankCheckValue(DR.Item("todoke_id"), TypeS.Str).ToString
                 Case Else
-                    ls_moji &= "  №" & BlankCheckValue(DR.Item("todoke_id"), TypeS.ConStr).ToString
+                    ls_moji &= "  №" & BlankCheckValue(DR.Item("todoke_id"), TypeS.Str).ToString
             End Select
 
             objList.stringLT(ls_moji, il_retu + 8.41, il_gyo + 2.59, 7, 5.9, 1.51)
@@ -599,12 +599,12 @@ Public Class Cpt_A4_laser_780
             If DR.Item("irai_id").ToString = DR.Item("todoke_id").ToString Then
                 Select Case DR.Item("irai_print_kbn").ToString
                     Case "1"
-                        ls_moji = Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.ConStr), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.ConStr), 4)
+                        ls_moji = Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.Str), 4)
                     Case "2"
-                        ls_moji = Mid(BlankCheckValue(DR.Item("company_zip"), TypeS.ConStr), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("company_zip"), TypeS.ConStr), 4)
+                        ls_moji = Mid(BlankCheckValue(DR.Item("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("company_zip"), TypeS.Str), 4)
                 End Select
             Else
-                ls_moji = Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.ConStr), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.ConStr), 4)
+                ls_moji = Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.Str), 4)
             End If
 
             objList.stringLC(ls_moji, il_retu + 9.7, il_gyo + 4.12, 7, 5.08, 0.25)
@@ -614,8 +614,8 @@ Public Class Cpt_A4_laser_780
             If DR.Item("irai_id").ToString = DR.Item("todoke_id").ToString Then
                 Select Case DR.Item("irai_print_kbn").ToString
                     Case "1"
-                        ls_moji = BlankCheckValue(DR.Item("irai_add1"), TypeS.ConStr).ToString & vbCrLf & BlankCheckValue(DR.Item("irai_add2"), TypeS.ConStr).ToString & vbCrLf & BlankCheckValue(DR.Item("irai_name2"), TypeS.ConStr).ToString & vbCrLf & BlankCheckValue(DR.Item("irai_name"), TypeS.ConStr).ToString & " "
-                        Select Case BlankCheckValue(DR.Item("irai_keisyo"), TypeS.ConStr).ToString
+                        ls_moji = BlankCheckValue(DR.Item("irai_add1"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(DR.Item("irai_add2"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(DR.Item("irai_name2"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(DR.Item("irai_name"), TypeS.Str).ToString & " "
+                        Select Case BlankCheckValue(DR.Item("irai_keisyo"), TypeS.Str).ToString
                             Case "001"      '敬称 様・御中
                                 ls_moji &= "様"
                             Case "002"      '敬称 様・御中
@@ -625,27 +625,27 @@ Public Class Cpt_A4_laser_780
                             Case Else
                                 ls_moji &= "様"
                         End Select
-                        ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("irai_tel"), TypeS.ConStr).ToString
+                        ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("irai_tel"), TypeS.Str).ToString
 
-                        Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.ConStr).ToString
+                        Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.Str).ToString
                             Case "0"
                                 ls_moji &= ""
                             Case "1"
-                                ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.ConStr).ToString
+                                ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.Str).ToString
                             Case Else
-                                ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.ConStr).ToString
+                                ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.Str).ToString
                         End Select
 
                     Case "2"
-                        ls_moji = BlankCheckValue(DR.Item("company_add1"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("company_add2"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("company_name"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("daihyo_name"), TypeS.ConStr) + " "
-                        ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("company_tel"), TypeS.ConStr).ToString
+                        ls_moji = BlankCheckValue(DR.Item("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("company_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("company_name"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("daihyo_name"), TypeS.Str) + " "
+                        ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("company_tel"), TypeS.Str).ToString
 
                 End Select
 
             Else
-                ls_moji = BlankCheckValue(DR.Item("irai_add1"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("irai_add2"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("irai_name2"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("irai_name"), TypeS.ConStr) + " "
+                ls_moji = BlankCheckValue(DR.Item("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("irai_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("irai_name2"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("irai_name"), TypeS.Str) + " "
 
-                Select Case BlankCheckValue(DR.Item("irai_keisyo"), TypeS.ConStr).ToString
+                Select Case BlankCheckValue(DR.Item("irai_keisyo"), TypeS.Str).ToString
                     Case "001"      '敬称 様・御中
                         ls_moji &= "様"
                     Case "002"      '敬称 様・御中
@@ -655,15 +655,15 @@ Public Class Cpt_A4_laser_780
                     Case Else
                         ls_moji &= "様"
                 End Select
-                ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("irai_tel"), TypeS.ConStr).ToString
+                ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("irai_tel"), TypeS.Str).ToString
 
-                Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.ConStr).ToString
+                Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.Str).ToString
                     Case "0"
                         ls_moji &= ""
                     Case "1"
-                        ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.ConStr).ToString
+                        ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.Str).ToString
                     Case Else
-                        ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.ConStr).ToString
+                        ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.Str).ToString
                 End Select
             End If
 
@@ -730,7 +730,7 @@ Public Class Cpt_A4_laser_780
                     ls_moji = "冷凍  "
                 Case Else
             End Select
-            If DR.Item("tekiyo_print_kbn").ToString = "1" Then ls_moji += BlankCheckValue(DR.Item("tekiyo"), TypeS.ConStr)
+            If DR.Item("tekiyo_print_kbn").ToString = "1" Then ls_moji += BlankCheckValue(DR.Item("tekiyo"), TypeS.Str)
 
             Dim strKiboki As String
             ' The QR date is given as yyyyMMdd, and only when the date is set to print. If
@@ -803,11 +803,11 @@ Public Class Cpt_A4_laser_780
             ' value leaves all three flags False. The printed text uses the same two codes.
             Select Case DR.Item("cool_kbn").ToString
                 Case "1"
-                    qrcd.Value = cls_ypri.CreateQrString(DR.Item("toiawase").ToString, BlankCheckValue(DR.Item("todoke_zip"), TypeS.ConStr), strKiboki, kibo_time, False, True, False, "", "")
+                    qrcd.Value = cls_ypri.CreateQrString(DR.Item("toiawase").ToString, BlankCheckValue(DR.Item("todoke_zip"), TypeS.Str), strKiboki, kibo_time, False, True, False, "", "")
                 Case "2"
-                    qrcd.Value = cls_ypri.CreateQrString(DR.Item("toiawase").ToString, BlankCheckValue(DR.Item("todoke_zip"), TypeS.ConStr), strKiboki, kibo_time, True, False, False, "", "")
+                    qrcd.Value = cls_ypri.CreateQrString(DR.Item("toiawase").ToString, BlankCheckValue(DR.Item("todoke_zip"), TypeS.Str), strKiboki, kibo_time, True, False, False, "", "")
                 Case Else
-                    qrcd.Value = cls_ypri.CreateQrString(DR.Item("toiawase").ToString, BlankCheckValue(DR.Item("todoke_zip"), TypeS.ConStr), strKiboki, kibo_time, False, False, False, "", "")
+                    qrcd.Value = cls_ypri.CreateQrString(DR.Item("toiawase").ToString, BlankCheckValue(DR.Item("todoke_zip"), TypeS.Str), strKiboki, kibo_time, False, False, False, "", "")
             End Select
 
             Dim metaFile2 As Image = qrcd.CreateMetafile
@@ -818,16 +818,16 @@ Public Class Cpt_A4_laser_780
 
             ' The noshi line is appended only after the QR code is drawn, so ls_moji must not be
             ' reset between the tekiyo text and this line.
-            If DR.Item("nosi_print_kbn").ToString = "1" Then ls_moji = ls_moji + vbCrLf + BlankCheckValue(DR.Item("nosi"), TypeS.ConStr)
+            If DR.Item("nosi_print_kbn").ToString = "1" Then ls_moji = ls_moji + vbCrLf + BlankCheckValue(DR.Item("nosi"), TypeS.Str)
 
             objList.stringLT(ls_moji, il_retu + 9.19, il_gyo + 6.26, 7, 5.59, 1)
 
-            If BlankCheckValue(DR.Item("ukeno_print_kbn"), TypeS.ConStr).ToString = "1" Then
+            If BlankCheckValue(DR.Item("ukeno_print_kbn"), TypeS.Str).ToString = "1" Then
                 objList.stringLT("受付番号:" & DR.Item("Denno").ToString & "-" & DR.Item("sort_no").ToString, il_retu + 11.8, il_gyo + 7.27, 7, 5.59, 1)
             End If
 
-            If BlankCheckValue(DR.Item("haso_print_kbn"), TypeS.ConStr).ToString = "1" Then
-                objList.stringLT("発送元：" & BlankCheckValue(DR.Item("company_name"), TypeS.ConStr).ToString & vbCrLf & BlankCheckValue(DR.Item("daihyo_name"), TypeS.ConStr).ToString & vbCrLf & "Tel " & BlankCheckValue(DR.Item("company_tel"), TypeS.ConStr).ToString, il_retu + 8.41, il_gyo + 7.27, 9, 3.8, 0.7)
+            If BlankCheckValue(DR.Item("haso_print_kbn"), TypeS.Str).ToString = "1" Then
+                objList.stringLT("発送元：" & BlankCheckValue(DR.Item("company_name"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(DR.Item("daihyo_name"), TypeS.Str).ToString & vbCrLf & "Tel " & BlankCheckValue(DR.Item("company_tel"), TypeS.Str).ToString, il_retu + 8.41, il_gyo + 7.27, 9, 3.8, 0.7)
             End If
 
             If ls_toiawase <> "" Then
@@ -854,13 +854,13 @@ Public Class Cpt_A4_laser_780
             objList.wakufillText("お届け先", System.Drawing.Brushes.White, il_retu + 0.6, il_gyo + 12.11, 1.2, 0.3, 6)
 
             ls_moji = ""
-            ls_moji = Mid(BlankCheckValue(DR.Item("todoke_zip"), TypeS.ConStr), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("todoke_zip"), TypeS.ConStr), 4)
+            ls_moji = Mid(BlankCheckValue(DR.Item("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("todoke_zip"), TypeS.Str), 4)
 
             objList.stringLT(ls_moji, il_retu + 1.8, il_gyo + 12.11, 7, 5.51, 0.25)
             ls_moji = ""
-            ls_moji = BlankCheckValue(DR.Item("todoke_add1"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("todoke_add2"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("todoke_name2"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("todoke_name"), TypeS.ConStr) + " "
+            ls_moji = BlankCheckValue(DR.Item("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("todoke_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("todoke_name2"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("todoke_name"), TypeS.Str) + " "
 
-            Select Case BlankCheckValue(DR.Item("todoke_keisyo"), TypeS.ConStr).ToString
+            Select Case BlankCheckValue(DR.Item("todoke_keisyo"), TypeS.Str).ToString
                 Case "001"      '敬称 様・御中
                     ls_moji &= "様"
                 Case "002"      '敬称 様・御中
@@ -870,15 +870,15 @@ Public Class Cpt_A4_laser_780
                 Case Else
                     ls_moji &= "様"
             End Select
-            ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("todoke_tel"), TypeS.ConStr).ToString
+            ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("todoke_tel"), TypeS.Str).ToString
 
-            Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.ConStr).ToString
+            Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.Str).ToString
                 Case "0"
                     ls_moji &= ""
                 Case "1"
-                    ls_moji &= "  №" & BlankCheckValue(DR.Item("todoke_id"), TypeS.ConStr).ToString
+                    ls_moji &= "  №" & BlankCheckValue(DR.Item("todoke_id"), TypeS.Str).ToString
                 Case Else
-                    ls_moji &= "  №" & BlankCheckValue(DR.Item("todoke_id"), TypeS.ConStr).ToString
+                    ls_moji &= "  №" & BlankCheckValue(DR.Item("todoke_id"), TypeS.Str).ToString
             End Select
 
             objList.stringLT(ls_moji, il_retu + 0.61, il_gyo + 12.42, 7, 6.3, 1.51)
@@ -890,12 +890,12 @@ Public Class Cpt_A4_laser_780
             If DR.Item("irai_id").ToString = DR.Item("todoke_id").ToString Then
                 Select Case DR.Item("irai_print_kbn").ToString
                     Case "1"
-                        ls_moji = Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.ConStr), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.ConStr), 4)
+                        ls_moji = Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.Str), 4)
                     Case "2"
-                        ls_moji = Mid(BlankCheckValue(DR.Item("company_zip"), TypeS.ConStr), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("company_zip"), TypeS.ConStr), 4)
+                        ls_moji = Mid(BlankCheckValue(DR.Item("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("company_zip"), TypeS.Str), 4)
                 End Select
             Else
-                ls_moji = Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.ConStr), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.ConStr), 4)
+                ls_moji = Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.Str), 4)
             End If
 
             objList.stringLC(ls_moji, il_retu + 1.8, il_gyo + 13.94, 7, 5.51, 0.25)
@@ -905,8 +905,8 @@ Public Class Cpt_A4_laser_780
             If DR.Item("irai_id").ToString = DR.Item("todoke_id").ToString Then
                 Select Case DR.Item("irai_print_kbn").ToString
                     Case "1"
-                        ls_moji = BlankCheckValue(DR.Item("irai_add1"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("irai_add2"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("irai_name2"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("irai_name"), TypeS.ConStr) + " "
-                        Select Case BlankCheckValue(DR.Item("irai_keisyo"), TypeS.ConStr).ToString
+                        ls_moji = BlankCheckValue(DR.Item("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("irai_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("irai_name2"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(DR.Item("irai_keisyo"), TypeS.Str).ToString
                             Case "001"      '敬称 様・御中
                                 ls_moji &= "様"
                             Case "002"      '敬称 様・御中
@@ -916,27 +916,27 @@ Public Class Cpt_A4_laser_780
                             Case Else
                                 ls_moji &= "様"
                         End Select
-                        ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("irai_tel"), TypeS.ConStr).ToString
+                        ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("irai_tel"), TypeS.Str).ToString
 
-                        Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.ConStr).ToString
+                        Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.Str).ToString
                             Case "0"
                                 ls_moji &= ""
                             Case "1"
-                                ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.ConStr).ToString
+                                ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.Str).ToString
                             Case Else
-                                ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.ConStr).ToString
+                                ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.Str).ToString
                         End Select
 
                     Case "2"
-                        ls_moji = BlankCheckValue(DR.Item("company_add1"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("company_add2"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("company_name"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("daihyo_name"), TypeS.ConStr) + " "
-                        ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("company_tel"), TypeS.ConStr).ToString
+                        ls_moji = BlankCheckValue(DR.Item("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("company_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("company_name"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("daihyo_name"), TypeS.Str) + " "
+                        ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("company_tel"), TypeS.Str).ToString
 
                 End Select
 
             Else
-                ls_moji = BlankCheckValue(DR.Item("irai_add1"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("irai_add2"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("irai_name2"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("irai_name"), TypeS.ConStr) + " "
+                ls_moji = BlankCheckValue(DR.Item("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("irai_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("irai_name2"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("irai_name"), TypeS.Str) + " "
 
-                Select Case BlankCheckValue(DR.Item("irai_keisyo"), TypeS.ConStr).ToString
+                Select Case BlankCheckValue(DR.Item("irai_keisyo"), TypeS.Str).ToString
                     Case "001"      '敬称 様・御中
                         ls_moji &= "様"
                     Case "002"      '敬称 様・御中
@@ -946,15 +946,15 @@ Public Class Cpt_A4_laser_780
                     Case Else
                         ls_moji &= "様"
                 End Select
-                ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("irai_tel"), TypeS.ConStr).ToString
+                ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("irai_tel"), TypeS.Str).ToString
 
-                Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.ConStr).ToString
+                Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.Str).ToString
                     Case "0"
                         ls_moji &= ""
                     Case "1"
-                        ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.ConStr).ToString
+                        ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.Str).ToString
                     Case Else
-                        ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.ConStr).ToString
+                        ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.Str).ToString
                 End Select
             End If
 
@@ -1019,11 +1019,11 @@ Public Class Cpt_A4_laser_780
 
             Select Case DR.Item("cool_kbn").ToString
                 Case "1"
-                    qrcd2.Value = cls_ypri.CreateQrString(DR.Item("toiawase").ToString, BlankCheckValue(DR.Item("todoke_zip"), TypeS.ConStr), strKiboki2, kibo_time2, False, True, False, "", "")
+                    qrcd2.Value = cls_ypri.CreateQrString(DR.Item("toiawase").ToString, BlankCheckValue(DR.Item("todoke_zip"), TypeS.Str), strKiboki2, kibo_time2, False, True, False, "", "")
                 Case "2"
-                    qrcd2.Value = cls_ypri.CreateQrString(DR.Item("toiawase").ToString, BlankCheckValue(DR.Item("todoke_zip"), TypeS.ConStr), strKiboki2, kibo_time2, True, False, False, "", "")
+                    qrcd2.Value = cls_ypri.CreateQrString(DR.Item("toiawase").ToString, BlankCheckValue(DR.Item("todoke_zip"), TypeS.Str), strKiboki2, kibo_time2, True, False, False, "", "")
                 Case Else
-                    qrcd2.Value = cls_ypri.CreateQrString(DR.Item("toiawase").ToString, BlankCheckValue(DR.Item("todoke_zip"), TypeS.ConStr), strKiboki2, kibo_time2, False, False, False, "", "")
+                    qrcd2.Value = cls_ypri.CreateQrString(DR.Item("toiawase").ToString, BlankCheckValue(DR.Item("todoke_zip"), TypeS.Str), strKiboki2, kibo_time2, False, False, False, "", "")
             End Select
 
             ' The lower-left QR code is drawn 59 mm right and 138 mm down from the label origin,
@@ -1036,9 +1036,9 @@ Public Class Cpt_A4_laser_780
             objList.wakufillText("品名", System.Drawing.Brushes.White, il_retu + 0.6, il_gyo + 15.78, 0.79, 0.3, 6)
 
             ls_moji = ""
-            If DR.Item("print_flg1").ToString = "1" Then ls_moji = BlankCheckValue(BlankCheckValue(DR.Item("syohin_name1"), TypeS.ConStr) & IIf(BlankCheckValue(DR.Item("Syohin_su1"), TypeS.StrS) = 0, "", " × " & BlankCheckValue(DR.Item("Syohin_su1"), TypeS.StrS).ToString), TypeS.ConStr)
-            If DR.Item("print_flg2").ToString = "1" Then ls_moji = ls_moji + vbCrLf + BlankCheckValue(BlankCheckValue(DR.Item("syohin_name2"), TypeS.ConStr) & IIf(BlankCheckValue(DR.Item("Syohin_su2"), TypeS.StrS) = 0, "", " × " & BlankCheckValue(DR.Item("Syohin_su2"), TypeS.StrS).ToString), TypeS.ConStr)
-            If DR.Item("print_flg3").ToString = "1" Then ls_moji = ls_moji + vbCrLf + BlankCheckValue(BlankCheckValue(DR.Item("syohin_name3"), TypeS.ConStr) & IIf(BlankCheckValue(DR.Item("Syohin_su3"), TypeS.StrS) = 0, "", " × " & BlankCheckValue(DR.Item("Syohin_su3"), TypeS.StrS).ToString), TypeS.ConStr)
+            If DR.Item("print_flg1").ToString = "1" Then ls_moji = BlankCheckValue(BlankCheckValue(DR.Item("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(DR.Item("Syohin_su1"), TypeS.Str) = 0, "", " × " & BlankCheckValue(DR.Item("Syohin_su1"), TypeS.Str).ToString), TypeS.Str)
+            If DR.Item("print_flg2").ToString = "1" Then ls_moji = ls_moji + vbCrLf + BlankCheckValue(BlankCheckValue(DR.Item("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(DR.Item("Syohin_su2"), TypeS.Str) = 0, "", " × " & BlankCheckValue(DR.Item("Syohin_su2"), TypeS.Str).ToString), TypeS.Str)
+            If DR.Item("print_flg3").ToString = "1" Then ls_moji = ls_moji + vbCrLf + BlankCheckValue(BlankCheckValue(DR.Item("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(DR.Item("Syohin_su3"), TypeS.Str) = 0, "", " × " & BlankCheckValue(DR.Item("Syohin_su3"), TypeS.Str).ToString), TypeS.Str)
 
             objList.stringLT(ls_moji, il_retu + 1.38, il_gyo + 15.78, 7, 5.59, 0.7)
 
@@ -1101,30 +1101,30 @@ Public Class Cpt_A4_laser_780
                     ls_moji = "冷凍  "
                 Case Else
             End Select
-            If DR.Item("tekiyo_print_kbn").ToString = "1" Then ls_moji += BlankCheckValue(DR.Item("tekiyo"), TypeS.ConStr)
-            If DR.Item("nosi_print_kbn").ToString = "1" Then ls_moji = ls_moji + vbCrLf + BlankCheckValue(DR.Item("nosi"), TypeS.ConStr)
+            If DR.Item("tekiyo_print_kbn").ToString = "1" Then ls_moji += BlankCheckValue(DR.Item("tekiyo"), TypeS.Str)
+            If DR.Item("nosi_print_kbn").ToString = "1" Then ls_moji = ls_moji + vbCrLf + BlankCheckValue(DR.Item("nosi"), TypeS.Str)
 
             objList.stringLT(ls_moji, il_retu + 1.39, il_gyo + 16.78, 7, 4.61, 0.7)
 
-            If BlankCheckValue(DR.Item("ukeno_print_kbn"), TypeS.ConStr).ToString = "1" Then
+            If BlankCheckValue(DR.Item("ukeno_print_kbn"), TypeS.Str).ToString = "1" Then
                 objList.stringLT("受付番号:" & DR.Item("Denno").ToString & "-" & DR.Item("sort_no").ToString, il_retu + 4.6, il_gyo + 17.4, 7, 4.61, 1)
             End If
 
-            If BlankCheckValue(DR.Item("haso_print_kbn"), TypeS.ConStr).ToString = "1" Then
+            If BlankCheckValue(DR.Item("haso_print_kbn"), TypeS.Str).ToString = "1" Then
                 ' The two lower blocks print only the company name as the sender. The upper blocks
                 ' also print daihyo_name and the telephone number.
-                objList.stringLT("発送元：" & BlankCheckValue(DR.Item("company_name"), TypeS.ConStr).ToString, il_retu + 0.6, il_gyo + 17.4, 7, 3.8, 0.7)
+                objList.stringLT("発送元：" & BlankCheckValue(DR.Item("company_name"), TypeS.Str).ToString, il_retu + 0.6, il_gyo + 17.4, 7, 3.8, 0.7)
             End If
 
-            If BlankCheckValue(DR.Item("soryo_print_kbn"), TypeS.ConStr).ToString = "1" Then
+            If BlankCheckValue(DR.Item("soryo_print_kbn"), TypeS.Str).ToString = "1" Then
                 Dim sorymoji As String
                 sorymoji = ""
                 ' A fee of "" or "0" prints an empty string, so free or missing fees leave the box
                 ' blank.
-                If BlankCheckValue(DR.Item("soryo"), TypeS.ConStr).ToString = "" Or BlankCheckValue(DR.Item("soryo"), TypeS.ConStr).ToString = "0" Then
+                If BlankCheckValue(DR.Item("soryo"), TypeS.Str).ToString = "" Or BlankCheckValue(DR.Item("soryo"), TypeS.Str).ToString = "0" Then
                     sorymoji = ""
                 Else
-                    sorymoji = BlankCheckValue(DR.Item("soryo"), TypeS.ConStr).ToString()
+                    sorymoji = BlankCheckValue(DR.Item("soryo"), TypeS.Str).ToString()
                 End If
                 objList.stringLT(sorymoji, il_retu + 2.38, il_gyo + 18.23, 11, 1.51, 0.71)
             End If
@@ -1149,13 +1149,13 @@ Public Class Cpt_A4_laser_780
             objList.wakufillText("お届け先", System.Drawing.Brushes.White, il_retu + 7.91, il_gyo + 12.11, 1.2, 0.3, 6)
 
             ls_moji = ""
-            ls_moji = Mid(BlankCheckValue(DR.Item("todoke_zip"), TypeS.ConStr), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("todoke_zip"), TypeS.ConStr), 4)
+            ls_moji = Mid(BlankCheckValue(DR.Item("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("todoke_zip"), TypeS.Str), 4)
 
             objList.stringLT(ls_moji, il_retu + 9.19, il_gyo + 12.11, 7, 5.51, 0.25)
             ls_moji = ""
-            ls_moji = BlankCheckValue(DR.Item("todoke_add1"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("todoke_add2"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("todoke_name2"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("todoke_name"), TypeS.ConStr) + " "
+            ls_moji = BlankCheckValue(DR.Item("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("todoke_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("todoke_name2"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("todoke_name"), TypeS.Str) + " "
 
-            Select Case BlankCheckValue(DR.Item("todoke_keisyo"), TypeS.ConStr).ToString
+            Select Case BlankCheckValue(DR.Item("todoke_keisyo"), TypeS.Str).ToString
                 Case "001"      '敬称 様・御中
                     ls_moji &= "様"
                 Case "002"      '敬称 様・御中
@@ -1165,15 +1165,15 @@ Public Class Cpt_A4_laser_780
                 Case Else
                     ls_moji &= "様"
             End Select
-            ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("todoke_tel"), TypeS.ConStr).ToString
+            ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("todoke_tel"), TypeS.Str).ToString
 
-            Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.ConStr).ToString
+            Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.Str).ToString
                 Case "0"
                     ls_moji &= ""
                 Case "1"
-                    ls_moji &= "  №" & BlankCheckValue(DR.Item("todoke_id"), TypeS.ConStr).ToString
+                    ls_moji &= "  №" & BlankCheckValue(DR.Item("todoke_id"), TypeS.Str).ToString
                 Case Else
-                    ls_moji &= "  №" & BlankCheckValue(DR.Item("todoke_id"), TypeS.ConStr).ToString
+                    ls_moji &= "  №" & BlankCheckValue(DR.Item("todoke_id"), TypeS.Str).ToString
             End Select
 
             objList.stringLT(ls_moji, il_retu + 7.91, il_gyo + 12.42, 7, 5.9, 1.51)
@@ -1185,12 +1185,12 @@ Public Class Cpt_A4_laser_780
             If DR.Item("irai_id").ToString = DR.Item("todoke_id").ToString Then
                 Select Case DR.Item("irai_print_kbn").ToString
                     Case "1"
-                        ls_moji = Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.ConStr), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.ConStr), 4)
+                        ls_moji = Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.Str), 4)
                     Case "2"
-                        ls_moji = Mid(BlankCheckValue(DR.Item("company_zip"), TypeS.ConStr), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("company_zip"), TypeS.ConStr), 4)
+                        ls_moji = Mid(BlankCheckValue(DR.Item("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("company_zip"), TypeS.Str), 4)
                 End Select
             Else
-                ls_moji = Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.ConStr), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.ConStr), 4)
+                ls_moji = Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(DR.Item("irai_zip"), TypeS.Str), 4)
             End If
 
             objList.stringLC(ls_moji, il_retu + 9.2, il_gyo + 13.94, 7, 5.51, 0.25)
@@ -1200,8 +1200,8 @@ Public Class Cpt_A4_laser_780
             If DR.Item("irai_id").ToString = DR.Item("todoke_id").ToString Then
                 Select Case DR.Item("irai_print_kbn").ToString
                     Case "1"
-                        ls_moji = BlankCheckValue(DR.Item("irai_add1"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("irai_add2"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("irai_name2"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("irai_name"), TypeS.ConStr) + " "
-                        Select Case BlankCheckValue(DR.Item("irai_keisyo"), TypeS.ConStr).ToString
+                        ls_moji = BlankCheckValue(DR.Item("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("irai_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("irai_name2"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(DR.Item("irai_keisyo"), TypeS.Str).ToString
                             Case "001"      '敬称 様・御中
                                 ls_moji &= "様"
                             Case "002"      '敬称 様・御中
@@ -1211,27 +1211,27 @@ Public Class Cpt_A4_laser_780
                             Case Else
                                 ls_moji &= "様"
                         End Select
-                        ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("irai_tel"), TypeS.ConStr).ToString
+                        ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("irai_tel"), TypeS.Str).ToString
 
-                        Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.ConStr).ToString
+                        Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.Str).ToString
                             Case "0"
                                 ls_moji &= ""
                             Case "1"
-                                ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.ConStr).ToString
+                                ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.Str).ToString
                             Case Else
-                                ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.ConStr).ToString
+                                ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.Str).ToString
                         End Select
 
                     Case "2"
-                        ls_moji = BlankCheckValue(DR.Item("company_add1"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("company_add2"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("company_name"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("daihyo_name"), TypeS.ConStr) + " "
-                        ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("company_tel"), TypeS.ConStr).ToString
+                        ls_moji = BlankCheckValue(DR.Item("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("company_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("company_name"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("daihyo_name"), TypeS.Str) + " "
+                        ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("company_tel"), TypeS.Str).ToString
 
                 End Select
 
             Else
-                ls_moji = BlankCheckValue(DR.Item("irai_add1"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("irai_add2"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("irai_name2"), TypeS.ConStr) + vbCrLf + BlankCheckValue(DR.Item("irai_name"), TypeS.ConStr) + " "
+                ls_moji = BlankCheckValue(DR.Item("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("irai_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("irai_name2"), TypeS.Str) + vbCrLf + BlankCheckValue(DR.Item("irai_name"), TypeS.Str) + " "
 
-                Select Case BlankCheckValue(DR.Item("irai_keisyo"), TypeS.ConStr).ToString
+                Select Case BlankCheckValue(DR.Item("irai_keisyo"), TypeS.Str).ToString
                     Case "001"      '敬称 様・御中
                         ls_moji &= "様"
                     Case "002"      '敬称 様・御中
@@ -1241,15 +1241,15 @@ Public Class Cpt_A4_laser_780
                     Case Else
                         ls_moji &= "様"
                 End Select
-                ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("irai_tel"), TypeS.ConStr).ToString
+                ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("irai_tel"), TypeS.Str).ToString
 
-                Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.ConStr).ToString
+                Select Case BlankCheckValue(DR.Item("custno_print_kbn"), TypeS.Str).ToString
                     Case "0"
                         ls_moji &= ""
                     Case "1"
-                        ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.ConStr).ToString
+                        ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.Str).ToString
                     Case Else
-                        ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.ConStr).ToString
+                        ls_moji &= "  №" & BlankCheckValue(DR.Item("irai_id"), TypeS.Str).ToString
                 End Select
             End If
 
@@ -1259,9 +1259,9 @@ Public Class Cpt_A4_laser_780
             objList.wakufillText("品名", System.Drawing.Brushes.White, il_retu + 7.91, il_gyo + 15.78, 0.79, 0.3, 6)
 
             ls_moji = ""
-            If DR.Item("print_flg1").ToString = "1" Then ls_moji = BlankCheckValue(BlankCheckValue(DR.Item("syohin_name1"), TypeS.ConStr) & IIf(BlankCheckValue(DR.Item("Syohin_su1"), TypeS.StrS) = 0, "", " × " & BlankCheckValue(DR.Item("Syohin_su1"), TypeS.StrS).ToString), TypeS.ConStr)
-            If DR.Item("print_flg2").ToString = "1" Then ls_moji = ls_moji + vbCrLf + BlankCheckValue(BlankCheckValue(DR.Item("syohin_name2"), TypeS.ConStr) & IIf(BlankCheckValue(DR.Item("Syohin_su2"), TypeS.StrS) = 0, "", " × " & BlankCheckValue(DR.Item("Syohin_su2"), TypeS.StrS).ToString), TypeS.ConStr)
-            If DR.Item("print_flg3").ToString = "1" Then ls_moji = ls_moji + vbCrLf + BlankCheckValue(BlankCheckValue(DR.Item("syohin_name3"), TypeS.ConStr) & IIf(BlankCheckValue(DR.Item("Syohin_su3"), TypeS.StrS) = 0, "", " × " & BlankCheckValue(DR.Item("Syohin_su3"), TypeS.StrS).ToString), TypeS.ConStr)
+            If DR.Item("print_flg1").ToString = "1" Then ls_moji = BlankCheckValue(BlankCheckValue(DR.Item("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(DR.Item("Syohin_su1"), TypeS.Str) = 0, "", " × " & BlankCheckValue(DR.Item("Syohin_su1"), TypeS.Str).ToString), TypeS.Str)
+            If DR.Item("print_flg2").ToString = "1" Then ls_moji = ls_moji + vbCrLf + BlankCheckValue(BlankCheckValue(DR.Item("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(DR.Item("Syohin_su2"), TypeS.Str) = 0, "", " × " & BlankCheckValue(DR.Item("Syohin_su2"), TypeS.Str).ToString), TypeS.Str)
+            If DR.Item("print_flg3").ToString = "1" Then ls_moji = ls_moji + vbCrLf + BlankCheckValue(BlankCheckValue(DR.Item("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(DR.Item("Syohin_su3"), TypeS.Str) = 0, "", " × " & BlankCheckValue(DR.Item("Syohin_su3"), TypeS.Str).ToString), TypeS.Str)
 
             objList.stringLT(ls_moji, il_retu + 8.71, il_gyo + 15.78, 7, 5.59, 0.7)
 
@@ -1324,27 +1324,27 @@ Public Class Cpt_A4_laser_780
                     ls_moji = "冷凍  "
                 Case Else
             End Select
-            If DR.Item("tekiyo_print_kbn").ToString = "1" Then ls_moji += BlankCheckValue(DR.Item("tekiyo"), TypeS.ConStr)
-            If DR.Item("nosi_print_kbn").ToString = "1" Then ls_moji = ls_moji + vbCrLf + BlankCheckValue(DR.Item("nosi"), TypeS.ConStr)
+            If DR.Item("tekiyo_print_kbn").ToString = "1" Then ls_moji += BlankCheckValue(DR.Item("tekiyo"), TypeS.Str)
+            If DR.Item("nosi_print_kbn").ToString = "1" Then ls_moji = ls_moji + vbCrLf + BlankCheckValue(DR.Item("nosi"), TypeS.Str)
 
             objList.stringLT(ls_moji, il_retu + 8.71, il_gyo + 16.78, 7, 4.61, 0.7)
 
-            If BlankCheckValue(DR.Item("ukeno_print_kbn"), TypeS.ConStr).ToString = "1" Then
+            If BlankCheckValue(DR.Item("ukeno_print_kbn"), TypeS.Str).ToString = "1" Then
                 objList.stringLT("受付番号:" & DR.Item("Denno").ToString & "-" & DR.Item("sort_no").ToString, il_retu + 11.8, il_gyo + 17.4, 7, 4.61, 1)
             End If
 
-            If BlankCheckValue(DR.Item("haso_print_kbn"), TypeS.ConStr).ToString = "1" Then
-                objList.stringLT("発送元：" & BlankCheckValue(DR.Item("company_name"), TypeS.ConStr).ToString, il_retu + 7.91, il_gyo + 17.4, 7, 3.8, 0.7)
+            If BlankCheckValue(DR.Item("haso_print_kbn"), TypeS.Str).ToString = "1" Then
+                objList.stringLT("発送元：" & BlankCheckValue(DR.Item("company_name"), TypeS.Str).ToString, il_retu + 7.91, il_gyo + 17.4, 7, 3.8, 0.7)
             End If
 
 
-            If BlankCheckValue(DR.Item("soryo_print_kbn"), TypeS.ConStr).ToString = "1" Then
+            If BlankCheckValue(DR.Item("soryo_print_kbn"), TypeS.Str).ToString = "1" Then
                 Dim sorymoji As String
                 sorymoji = ""
-                If BlankCheckValue(DR.Item("soryo"), TypeS.ConStr).ToString = "" Or BlankCheckValue(DR.Item("soryo"), TypeS.ConStr).ToString = "0" Then
+                If BlankCheckValue(DR.Item("soryo"), TypeS.Str).ToString = "" Or BlankCheckValue(DR.Item("soryo"), TypeS.Str).ToString = "0" Then
                     sorymoji = ""
                 Else
-                    sorymoji = BlankCheckValue(DR.Item("soryo"), TypeS.ConStr).ToString()
+                    sorymoji = BlankCheckValue(DR.Item("soryo"), TypeS.Str).ToString()
                 End If
                 objList.stringLT(sorymoji, il_retu + 9.8, il_gyo + 18.23, 11, 1.51, 0.71)
             End If

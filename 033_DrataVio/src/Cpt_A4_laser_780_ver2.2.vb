@@ -115,12 +115,12 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 ' An empty tracking number skips the tracking text and both tracking barcodes.
                 ' A non-empty one must have at least 12 characters, because every place that
                 ' prints it cuts it into three groups of four with Substring.
-                Dim Work_toiawase As String = CStr(BlankCheckValue(myRow("toiawase"), TypeS.str))
+                Dim Work_toiawase As String = CStr(BlankCheckValue(myRow("toiawase"), TypeS.Str))
                 Dim soeji As String
                 ' A blank sorting code skips the sorting barcode and its text. A non-blank one
                 ' must have at least six characters, as it is cut into three two-character
                 ' parts below.
-                If BlankCheckValue(myRow("siwake_cd").ToString(), TypeS.str) = "" Then
+                If BlankCheckValue(myRow("siwake_cd").ToString(), TypeS.Str) = "" Then
                     soeji = ""
                 Else
                     soeji = myRow("siwake_cd").ToString()
@@ -180,21 +180,21 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 ' The postal code is split after three characters: "1234567" becomes
                 ' "123-4567". Mid returns "" when the start is past the end, so an empty code
                 ' prints as "〒-".
-                strTemp = Mid(CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.str)), 4)
+                strTemp = Mid(CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.Str)), 4)
                 BtmPrint.stringLT("〒" & strTemp, line_v + 1.35, line_h + 2.64, 8, 5.69, 0.3)
-                BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("todoke_tel"), TypeS.str).ToString(), line_v + 3.85, line_h + 2.64, 10, 3, 0.4)
+                BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("todoke_tel"), TypeS.Str).ToString(), line_v + 3.85, line_h + 2.64, 10, 3, 0.4)
 
                 ' Three lines: address 1, address 2 and name 2. A blank part still keeps its
                 ' line break, so the lines after it do not move up.
-                strTemp = BlankCheckValue(myRow("todoke_add1"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("todoke_add2"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("todoke_name2"), TypeS.str).ToString()
+                strTemp = BlankCheckValue(myRow("todoke_add1"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("todoke_add2"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("todoke_name2"), TypeS.Str).ToString()
                 BtmPrint.stringLT(strTemp, line_v + 1.35, line_h + 3.0, 11, 6, 1.3)
 
                 strTemp = ""
-                strTemp = BlankCheckValue(myRow("todoke_name"), TypeS.str).ToString() & " "
+                strTemp = BlankCheckValue(myRow("todoke_name"), TypeS.Str).ToString() & " "
                 ' Honorific codes: 001 gives 様, 002 gives 御中, 003 gives 先生. Any other code,
                 ' blank included, falls back to 様. The same table is repeated for every name
                 ' block on the label.
-                Select Case BlankCheckValue(myRow("todoke_keisyo"), TypeS.str)
+                Select Case BlankCheckValue(myRow("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         strTemp &= "様"
                     Case "002"
@@ -220,12 +220,12 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 If myRow("irai_id").ToString() = myRow("todoke_id").ToString() Then
                     Select Case myRow("irai_print_kbn").ToString()
                         Case "1"
-                            strTemp = Mid(BlankCheckValue(myRow("irai_zip"), TypeS.str).ToString(), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("irai_zip").ToString(), TypeS.str)), 4)
+                            strTemp = Mid(BlankCheckValue(myRow("irai_zip"), TypeS.Str).ToString(), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("irai_zip").ToString(), TypeS.Str)), 4)
                         Case "2"
-                            strTemp = Mid(BlankCheckValue(myRow("company_zip"), TypeS.str).ToString(), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("company_zip").ToString(), TypeS.str)), 4)
+                            strTemp = Mid(BlankCheckValue(myRow("company_zip"), TypeS.Str).ToString(), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("company_zip").ToString(), TypeS.Str)), 4)
                     End Select
                 Else
-                    strTemp = Mid(BlankCheckValue(myRow("irai_zip"), TypeS.str).ToString(), 1, 3) & "-" & Mid(BlankCheckValue(myRow("irai_zip"), TypeS.str).ToString(), 4)
+                    strTemp = Mid(BlankCheckValue(myRow("irai_zip"), TypeS.Str).ToString(), 1, 3) & "-" & Mid(BlankCheckValue(myRow("irai_zip"), TypeS.Str).ToString(), 4)
                 End If
                 BtmPrint.stringLT("〒" & strTemp, line_v + 1.35, line_h + 4.9, 8, 5.69, 0.3)
 
@@ -233,12 +233,12 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 If myRow("irai_id").ToString() = myRow("todoke_id").ToString() Then
                     Select Case myRow("irai_print_kbn").ToString()
                         Case "1"
-                            strTemp = BlankCheckValue(myRow("irai_add1"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("irai_add2"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("irai_name2"), TypeS.str).ToString()
-                            BtmPrint.stringLT("℡" & BlankCheckValue(myRow("irai_tel"), TypeS.str).ToString(), line_v + 3.85, line_h + 4.9, 10, 3, 0.4)
+                            strTemp = BlankCheckValue(myRow("irai_add1"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("irai_add2"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("irai_name2"), TypeS.Str).ToString()
+                            BtmPrint.stringLT("℡" & BlankCheckValue(myRow("irai_tel"), TypeS.Str).ToString(), line_v + 3.85, line_h + 4.9, 10, 3, 0.4)
                             BtmPrint.stringLT(strTemp, line_v + 1.35, line_h + 5.25, 11, 6, 1.3)
                             strTemp = ""
-                            strTemp = BlankCheckValue(myRow("irai_name"), TypeS.str).ToString() & " "
-                            Select Case BlankCheckValue(myRow("irai_keisyo"), TypeS.str).ToString()
+                            strTemp = BlankCheckValue(myRow("irai_name"), TypeS.Str).ToString() & " "
+                            Select Case BlankCheckValue(myRow("irai_keisyo"), TypeS.Str).ToString()
                                 Case "001"
                                     strTemp &= "様"
                                 Case "002"
@@ -250,20 +250,20 @@ Partial Public Class Cpt_A4_laser_780_ver2
                             End Select
                             BtmPrint.stringLT(strTemp, line_v + 1.35, line_h + 6.55, 12, 6, 0.6)
                         Case "2"
-                            BtmPrint.stringLT("℡" & BlankCheckValue(myRow("company_tel"), TypeS.str).ToString(), line_v + 3.85, line_h + 4.9, 10, 3, 0.4)
-                            strTemp = BlankCheckValue(myRow("company_add1"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("company_add2"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("company_name"), TypeS.str).ToString()
+                            BtmPrint.stringLT("℡" & BlankCheckValue(myRow("company_tel"), TypeS.Str).ToString(), line_v + 3.85, line_h + 4.9, 10, 3, 0.4)
+                            strTemp = BlankCheckValue(myRow("company_add1"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("company_add2"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("company_name"), TypeS.Str).ToString()
                             BtmPrint.stringLT(strTemp, line_v + 1.35, line_h + 5.25, 11, 6, 1.3)
                             ' The company case prints daihyo_name as the name line, without an
                             ' honorific.
-                            BtmPrint.stringLT(CStr(BlankCheckValue(myRow("daihyo_name"), TypeS.str)), line_v + 1.35, line_h + 6.55, 12, 6, 0.6)
+                            BtmPrint.stringLT(CStr(BlankCheckValue(myRow("daihyo_name"), TypeS.Str)), line_v + 1.35, line_h + 6.55, 12, 6, 0.6)
                     End Select
                 Else
-                    BtmPrint.stringLT("℡" & BlankCheckValue(myRow("irai_tel"), TypeS.str).ToString(), line_v + 3.85, line_h + 4.9, 10, 3, 0.4)
-                    strTemp = BlankCheckValue(myRow("irai_add1"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("irai_add2"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("irai_name2"), TypeS.str).ToString()
+                    BtmPrint.stringLT("℡" & BlankCheckValue(myRow("irai_tel"), TypeS.Str).ToString(), line_v + 3.85, line_h + 4.9, 10, 3, 0.4)
+                    strTemp = BlankCheckValue(myRow("irai_add1"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("irai_add2"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("irai_name2"), TypeS.Str).ToString()
                     BtmPrint.stringLT(strTemp, line_v + 1.35, line_h + 5.25, 11, 6, 1.3)
                     strTemp = ""
-                    strTemp = BlankCheckValue(myRow("irai_name"), TypeS.str).ToString() & " "
-                    Select Case BlankCheckValue(myRow("irai_keisyo"), TypeS.str).ToString()
+                    strTemp = BlankCheckValue(myRow("irai_name"), TypeS.Str).ToString() & " "
+                    Select Case BlankCheckValue(myRow("irai_keisyo"), TypeS.Str).ToString()
                         Case "001"
                             strTemp &= "様"
                         Case "002"
@@ -285,33 +285,33 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 ' Each item line prints only when its print_flg is "1", and a quantity of 0 is
                 ' left off. Items 2 and 3 are always preceded by a line break. A skipped item
                 ' 1 therefore leaves a blank first line, and item 2 stays on the second line.
-                If myRow("print_flg1").ToString() = "1" Then strTemp = BlankCheckValue(BlankCheckValue(myRow("syohin_name1"), TypeS.str) & IIf(BlankCheckValue(myRow("Syohin_su1"), TypeS.dec) = 0, "", " × " & BlankCheckValue(myRow("Syohin_su1"), TypeS.dec).ToString()), TypeS.str)
-                If myRow("print_flg2").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(BlankCheckValue(myRow("syohin_name2"), TypeS.str) & IIf(BlankCheckValue(myRow("Syohin_su2"), TypeS.dec) = 0, "", " × " & BlankCheckValue(myRow("Syohin_su2"), TypeS.dec).ToString()), TypeS.str)
-                If myRow("print_flg3").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(BlankCheckValue(myRow("syohin_name3"), TypeS.str) & IIf(BlankCheckValue(myRow("Syohin_su3"), TypeS.dec) = 0, "", " × " & BlankCheckValue(myRow("Syohin_su3"), TypeS.dec).ToString()), TypeS.str)
+                If myRow("print_flg1").ToString() = "1" Then strTemp = BlankCheckValue(BlankCheckValue(myRow("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(myRow("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(myRow("Syohin_su1"), TypeS.Num).ToString()), TypeS.Str)
+                If myRow("print_flg2").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(BlankCheckValue(myRow("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(myRow("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(myRow("Syohin_su2"), TypeS.Num).ToString()), TypeS.Str)
+                If myRow("print_flg3").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(BlankCheckValue(myRow("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(myRow("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(myRow("Syohin_su3"), TypeS.Num).ToString()), TypeS.Str)
                 ' A parcel count above zero adds one more line, such as "(3 ヶ口)". Zero or a
                 ' blank count adds nothing.
-                If BlankCheckValue(myRow("kogutisu"), TypeS.int) > 0 Then strTemp = strTemp & vbCrLf & "(" & BlankCheckValue(myRow("kogutisu"), TypeS.int).ToString() & " ヶ口)"
+                If BlankCheckValue(myRow("kogutisu"), TypeS.Num) > 0 Then strTemp = strTemp & vbCrLf & "(" & BlankCheckValue(myRow("kogutisu"), TypeS.Num).ToString() & " ヶ口)"
                 BtmPrint.stringLT(strTemp, line_v + 1.35, line_h + 7.2, 12, 6, 1)
 
                 If myRow("ukedt_print_kbn").ToString() = "1" Then
                     ' Month and day are padded to two characters with spaces so that single
                     ' digits line up: "5" becomes " 5".
-                    BtmPrint.stringCC(BlankCheckValue(myRow("ukedt_mm"), TypeS.str).ToString().PadLeft(2, " "c), line_v + 5.4, line_h + 9.0, 2.2, 0.5, 10)
-                    BtmPrint.stringCC(BlankCheckValue(myRow("ukedt_dd"), TypeS.str).ToString().PadLeft(2, " "c), line_v + 6.2, line_h + 9.0, 2.2, 0.5, 10)
+                    BtmPrint.stringCC(BlankCheckValue(myRow("ukedt_mm"), TypeS.Str).ToString().PadLeft(2, " "c), line_v + 5.4, line_h + 9.0, 2.2, 0.5, 10)
+                    BtmPrint.stringCC(BlankCheckValue(myRow("ukedt_dd"), TypeS.Str).ToString().PadLeft(2, " "c), line_v + 6.2, line_h + 9.0, 2.2, 0.5, 10)
                 End If
 
                 ' Denno and sort_no are joined by a hyphen, for example "受付番号:1001-2".
-                If BlankCheckValue(myRow("ukeno_print_kbn"), TypeS.str).ToString() = "1" Then BtmPrint.stringLT("受付番号:" & myRow("Denno").ToString() & "-" & myRow("sort_no").ToString(), line_v + 6.2, line_h + 8.8, 7, 1.2, 0.3)
+                If BlankCheckValue(myRow("ukeno_print_kbn"), TypeS.Str).ToString() = "1" Then BtmPrint.stringLT("受付番号:" & myRow("Denno").ToString() & "-" & myRow("sort_no").ToString(), line_v + 6.2, line_h + 8.8, 7, 1.2, 0.3)
 
-                If BlankCheckValue(myRow("haso_print_kbn"), TypeS.str).ToString() = "1" Then
+                If BlankCheckValue(myRow("haso_print_kbn"), TypeS.Str).ToString() = "1" Then
                     BtmPrint.FillRoundedRectangle("取扱", Brushes.Black, 8, line_v + 0.6, line_h + 8.3, 0.7, 0.9, Brushes.Black, Brushes.White, 0.1, 1)
                     ' When all three ypri_tori lines are blank, the company name,
                     ' representative, address and telephone are printed in their place. And
                     ' evaluates all three lookups.
-                    If BlankCheckValue(myRow("ypri_tori1"), TypeS.str).ToString() = "" And BlankCheckValue(myRow("ypri_tori2"), TypeS.str).ToString() = "" And BlankCheckValue(myRow("ypri_tori3"), TypeS.str).ToString() = "" Then
-                        BtmPrint.stringLT(BlankCheckValue(myRow("company_name"), TypeS.str).ToString() & " " & BlankCheckValue(myRow("daihyo_name"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("company_add1"), TypeS.str).ToString() & BlankCheckValue(myRow("company_add2"), TypeS.str).ToString() & vbCrLf & "Tel " & BlankCheckValue(myRow("company_tel"), TypeS.str).ToString(), line_v + 1.35, line_h + 8.3, 12, 4.4, 0.9)
+                    If BlankCheckValue(myRow("ypri_tori1"), TypeS.Str).ToString() = "" And BlankCheckValue(myRow("ypri_tori2"), TypeS.Str).ToString() = "" And BlankCheckValue(myRow("ypri_tori3"), TypeS.Str).ToString() = "" Then
+                        BtmPrint.stringLT(BlankCheckValue(myRow("company_name"), TypeS.Str).ToString() & " " & BlankCheckValue(myRow("daihyo_name"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("company_add1"), TypeS.Str).ToString() & BlankCheckValue(myRow("company_add2"), TypeS.Str).ToString() & vbCrLf & "Tel " & BlankCheckValue(myRow("company_tel"), TypeS.Str).ToString(), line_v + 1.35, line_h + 8.3, 12, 4.4, 0.9)
                     Else
-                        BtmPrint.stringLT(BlankCheckValue(myRow("ypri_tori1"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("ypri_tori2"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("ypri_tori3"), TypeS.str).ToString(), line_v + 1.35, line_h + 8.3, 12, 4.4, 0.9)
+                        BtmPrint.stringLT(BlankCheckValue(myRow("ypri_tori1"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("ypri_tori2"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("ypri_tori3"), TypeS.Str).ToString(), line_v + 1.35, line_h + 8.3, 12, 4.4, 0.9)
                     End If
                 End If
 
@@ -358,10 +358,10 @@ Partial Public Class Cpt_A4_laser_780_ver2
                     Case "2"
                         strTemp = "冷凍  "
                 End Select
-                If myRow("tekiyo_print_kbn").ToString() = "1" Then strTemp = strTemp + BlankCheckValue(myRow("tekiyo"), TypeS.str)
+                If myRow("tekiyo_print_kbn").ToString() = "1" Then strTemp = strTemp + BlankCheckValue(myRow("tekiyo"), TypeS.Str)
                 ' The noshi text always starts on its own line after the note, even when the
                 ' note is empty.
-                If myRow("nosi_print_kbn").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(myRow("nosi"), TypeS.str)
+                If myRow("nosi_print_kbn").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(myRow("nosi"), TypeS.Str)
                 BtmPrint.stringLT(strTemp, line_v + 4.21, line_h + 10.01, 12, 3.4, 1)
 
                 If Work_toiawase <> "" Then
@@ -375,15 +375,15 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 '----------------------------------
                 BtmPrint.FillRoundedRectangle("お届先", Brushes.Black, 8, line_v + 8.41, line_h + 2.31, 0.3, 1.5, Brushes.Black, Brushes.LightGray, 0.1, 1)
                 strTemp = ""
-                strTemp = Mid(CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.str)), 4)
+                strTemp = Mid(CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.Str)), 4)
                 BtmPrint.stringLT("〒" & strTemp, line_v + 8.8, line_h + 2.31, 7, 5.08, 0.25)
-                BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("todoke_tel"), TypeS.str).ToString(), line_v + 10.1, line_h + 2.31, 10, 2.8, 0.4)
+                BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("todoke_tel"), TypeS.Str).ToString(), line_v + 10.1, line_h + 2.31, 10, 2.8, 0.4)
                 strTemp = ""
-                strTemp = BlankCheckValue(myRow("todoke_add1"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("todoke_add2"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("todoke_name2"), TypeS.str)
+                strTemp = BlankCheckValue(myRow("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("todoke_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("todoke_name2"), TypeS.Str)
                 BtmPrint.stringLT(strTemp, line_v + 8.8, line_h + 2.71, 12, 5.5, 0.8)
                 strTemp = ""
-                strTemp = BlankCheckValue(myRow("todoke_name"), TypeS.str) + " "
-                Select Case BlankCheckValue(myRow("todoke_keisyo"), TypeS.str).ToString()
+                strTemp = BlankCheckValue(myRow("todoke_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(myRow("todoke_keisyo"), TypeS.Str).ToString()
                     Case "001"
                         strTemp &= "様"
                     Case "002"
@@ -402,12 +402,12 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 If myRow("irai_id").ToString() = myRow("todoke_id").ToString() Then
                     Select Case myRow("irai_print_kbn").ToString()
                         Case "1"
-                            strTemp = Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.str)), 4)
+                            strTemp = Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.Str)), 4)
                         Case "2"
-                            strTemp = Mid(CStr(BlankCheckValue(myRow("company_zip"), TypeS.str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("company_zip"), TypeS.str)), 4)
+                            strTemp = Mid(CStr(BlankCheckValue(myRow("company_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("company_zip"), TypeS.Str)), 4)
                     End Select
                 Else
-                    strTemp = Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.str)), 4)
+                    strTemp = Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.Str)), 4)
                 End If
                 BtmPrint.stringLT("〒" & strTemp, line_v + 8.8, line_h + 4.0, 7, 5.08, 0.25)
 
@@ -415,12 +415,12 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 If myRow("irai_id").ToString() = myRow("todoke_id").ToString() Then
                     Select Case myRow("irai_print_kbn").ToString()
                         Case "1"
-                            BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("irai_tel"), TypeS.str).ToString(), line_v + 10.1, line_h + 4.0, 10, 2.8, 0.4)
-                            strTemp = BlankCheckValue(myRow("irai_add1"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("irai_add2"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("irai_name2"), TypeS.str).ToString()
+                            BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("irai_tel"), TypeS.Str).ToString(), line_v + 10.1, line_h + 4.0, 10, 2.8, 0.4)
+                            strTemp = BlankCheckValue(myRow("irai_add1"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("irai_add2"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("irai_name2"), TypeS.Str).ToString()
                             BtmPrint.stringLT(strTemp, line_v + 8.8, line_h + 4.41, 12, 4, 0.8)
                             strTemp = ""
-                            strTemp = BlankCheckValue(myRow("irai_name"), TypeS.str).ToString() & " "
-                            Select Case BlankCheckValue(myRow("irai_keisyo"), TypeS.str).ToString()
+                            strTemp = BlankCheckValue(myRow("irai_name"), TypeS.Str).ToString() & " "
+                            Select Case BlankCheckValue(myRow("irai_keisyo"), TypeS.Str).ToString()
                                 Case "001"
                                     strTemp &= "様"
                                 Case "002"
@@ -432,18 +432,18 @@ Partial Public Class Cpt_A4_laser_780_ver2
                             End Select
                             BtmPrint.stringLT(strTemp, line_v + 8.8, line_h + 5.21, 12, 4, 0.4)
                         Case "2"
-                            BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("company_tel"), TypeS.str).ToString(), line_v + 10.1, line_h + 4.0, 10, 2.8, 0.4)
-                            strTemp = BlankCheckValue(myRow("company_add1"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("company_add2"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("company_name"), TypeS.str)
+                            BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("company_tel"), TypeS.Str).ToString(), line_v + 10.1, line_h + 4.0, 10, 2.8, 0.4)
+                            strTemp = BlankCheckValue(myRow("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("company_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("company_name"), TypeS.Str)
                             BtmPrint.stringLT(strTemp, line_v + 8.8, line_h + 4.41, 12, 4, 0.8)
-                            BtmPrint.stringLT(CStr(BlankCheckValue(myRow("daihyo_name"), TypeS.str)), line_v + 8.8, line_h + 5.21, 12, 4.2, 0.4)
+                            BtmPrint.stringLT(CStr(BlankCheckValue(myRow("daihyo_name"), TypeS.Str)), line_v + 8.8, line_h + 5.21, 12, 4.2, 0.4)
                     End Select
                 Else
-                    BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("irai_tel"), TypeS.str).ToString(), line_v + 10.1, line_h + 4.0, 10, 2.8, 0.4)
-                    strTemp = BlankCheckValue(myRow("irai_add1"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("irai_add2"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("irai_name2"), TypeS.str)
+                    BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("irai_tel"), TypeS.Str).ToString(), line_v + 10.1, line_h + 4.0, 10, 2.8, 0.4)
+                    strTemp = BlankCheckValue(myRow("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("irai_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("irai_name2"), TypeS.Str)
                     BtmPrint.stringLT(strTemp, line_v + 8.8, line_h + 4.41, 12, 4, 0.8)
                     strTemp = ""
-                    strTemp = BlankCheckValue(myRow("irai_name"), TypeS.str) + " "
-                    Select Case BlankCheckValue(myRow("irai_keisyo"), TypeS.str).ToString()
+                    strTemp = BlankCheckValue(myRow("irai_name"), TypeS.Str) + " "
+                    Select Case BlankCheckValue(myRow("irai_keisyo"), TypeS.Str).ToString()
                         Case "001"
                             strTemp &= "様"
                         Case "002"
@@ -494,7 +494,7 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 ' strTemp holds the note text from here until it is drawn after the QR code.
                 ' The QR code steps in between do not touch strTemp; anything that reused it
                 ' there would overwrite the note before it is printed.
-                If myRow("tekiyo_print_kbn").ToString() = "1" Then strTemp = strTemp + BlankCheckValue(myRow("tekiyo"), TypeS.str)
+                If myRow("tekiyo_print_kbn").ToString() = "1" Then strTemp = strTemp + BlankCheckValue(myRow("tekiyo"), TypeS.Str)
 
                 '----------------------------------
                 '引受用QRコード
@@ -541,11 +541,11 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 ' fifth; other values set neither.
                 Select Case myRow("cool_kbn").ToString()
                     Case "1"
-                        qrBarcode.Value = cls_ypri.CreateQrString(myRow("toiawase").ToString(), CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.str)), strReki_dt, strReki_tm, False, True, False, "", "")
+                        qrBarcode.Value = cls_ypri.CreateQrString(myRow("toiawase").ToString(), CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.Str)), strReki_dt, strReki_tm, False, True, False, "", "")
                     Case "2"
-                        qrBarcode.Value = cls_ypri.CreateQrString(myRow("toiawase").ToString(), CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.str)), strReki_dt, strReki_tm, True, False, False, "", "")
+                        qrBarcode.Value = cls_ypri.CreateQrString(myRow("toiawase").ToString(), CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.Str)), strReki_dt, strReki_tm, True, False, False, "", "")
                     Case Else
-                        qrBarcode.Value = cls_ypri.CreateQrString(myRow("toiawase").ToString(), CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.str)), strReki_dt, strReki_tm, False, False, False, "", "")
+                        qrBarcode.Value = cls_ypri.CreateQrString(myRow("toiawase").ToString(), CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.Str)), strReki_dt, strReki_tm, False, False, False, "", "")
                 End Select
                 imgQr = qrBarcode.CreateMetafile()
                 ' Drawn 15 by 15 millimetres whatever BarSize says, since DrawImage scales the
@@ -553,17 +553,17 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 e.Graphics.DrawImage(imgQr, Convert.ToSingle(line_v * 10 + leftmargin) + 131, Convert.ToSingle(line_h * 10 + topmargin) + 39, 15, 15)
                 BtmPrint.stringCC("↑引受用↑", line_v + 13.1, line_h + 5.6, 1.5, 0.2, 6)
 
-                If myRow("nosi_print_kbn").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(myRow("nosi"), TypeS.str)
+                If myRow("nosi_print_kbn").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(myRow("nosi"), TypeS.Str)
                 BtmPrint.stringLT(strTemp, line_v + 8.8, line_h + 6.1, 12, 5.08, 0.6)
 
-                If BlankCheckValue(myRow("ukeno_print_kbn"), TypeS.str).ToString() = "1" Then BtmPrint.stringLT("受付番号:" & myRow("Denno").ToString() & "-" & myRow("sort_no").ToString(), line_v + 12.5, line_h + 7.8, 6, 5.59, 1)
+                If BlankCheckValue(myRow("ukeno_print_kbn"), TypeS.Str).ToString() = "1" Then BtmPrint.stringLT("受付番号:" & myRow("Denno").ToString() & "-" & myRow("sort_no").ToString(), line_v + 12.5, line_h + 7.8, 6, 5.59, 1)
 
-                If BlankCheckValue(myRow("haso_print_kbn"), TypeS.str).ToString() = "1" Then
+                If BlankCheckValue(myRow("haso_print_kbn"), TypeS.Str).ToString() = "1" Then
                     BtmPrint.FillRoundedRectangle("取扱", Brushes.Black, 7, line_v + 8.41, line_h + 6.8, 0.3, 0.8, Brushes.Black, Brushes.White, 0.1, 1)
-                    If BlankCheckValue(myRow("ypri_tori1"), TypeS.str).ToString() = "" And BlankCheckValue(myRow("ypri_tori2"), TypeS.str).ToString() = "" And BlankCheckValue(myRow("ypri_tori3"), TypeS.str).ToString() = "" Then
-                        BtmPrint.stringLT(BlankCheckValue(myRow("company_name"), TypeS.str).ToString() & " " & BlankCheckValue(myRow("daihyo_name"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("company_add1"), TypeS.str).ToString() & BlankCheckValue(myRow("company_add2"), TypeS.str).ToString() & vbCrLf & "Tel " & BlankCheckValue(myRow("company_tel"), TypeS.str).ToString(), line_v + 8.8, line_h + 6.8, 10, 5, 0.8)
+                    If BlankCheckValue(myRow("ypri_tori1"), TypeS.Str).ToString() = "" And BlankCheckValue(myRow("ypri_tori2"), TypeS.Str).ToString() = "" And BlankCheckValue(myRow("ypri_tori3"), TypeS.Str).ToString() = "" Then
+                        BtmPrint.stringLT(BlankCheckValue(myRow("company_name"), TypeS.Str).ToString() & " " & BlankCheckValue(myRow("daihyo_name"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("company_add1"), TypeS.Str).ToString() & BlankCheckValue(myRow("company_add2"), TypeS.Str).ToString() & vbCrLf & "Tel " & BlankCheckValue(myRow("company_tel"), TypeS.Str).ToString(), line_v + 8.8, line_h + 6.8, 10, 5, 0.8)
                     Else
-                        BtmPrint.stringLT(BlankCheckValue(myRow("ypri_tori1"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("ypri_tori2"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("ypri_tori3"), TypeS.str).ToString(), line_v + 8.8, line_h + 6.8, 10, 5, 0.8)
+                        BtmPrint.stringLT(BlankCheckValue(myRow("ypri_tori1"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("ypri_tori2"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("ypri_tori3"), TypeS.Str).ToString(), line_v + 8.8, line_h + 6.8, 10, 5, 0.8)
                     End If
                 End If
 
@@ -595,15 +595,15 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 '----------------------------------
                 BtmPrint.FillRoundedRectangle("お届先", Brushes.Black, 8, line_v + 0.6, line_h + 12.11, 0.3, 1.3, Brushes.Black, Brushes.LightGray, 0.1, 1)
                 strTemp = ""
-                strTemp = Mid(CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.str)), 4)
+                strTemp = Mid(CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.Str)), 4)
                 BtmPrint.stringLT("〒" & strTemp, line_v + 1.0, line_h + 12.11, 7, 5.51, 0.25)
-                BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("todoke_tel"), TypeS.str).ToString(), line_v + 2.5, line_h + 12.11, 10, 5.51, 0.3)
+                BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("todoke_tel"), TypeS.Str).ToString(), line_v + 2.5, line_h + 12.11, 10, 5.51, 0.3)
                 strTemp = ""
-                strTemp = BlankCheckValue(myRow("todoke_add1"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("todoke_add2"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("todoke_name2"), TypeS.str)
+                strTemp = BlankCheckValue(myRow("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("todoke_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("todoke_name2"), TypeS.Str)
                 BtmPrint.stringLT(strTemp, line_v + 1.0, line_h + 12.41, 12, 4.7, 0.7)
                 strTemp = ""
-                strTemp = BlankCheckValue(myRow("todoke_name"), TypeS.str) + " "
-                Select Case BlankCheckValue(myRow("todoke_keisyo"), TypeS.str).ToString()
+                strTemp = BlankCheckValue(myRow("todoke_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(myRow("todoke_keisyo"), TypeS.Str).ToString()
                     Case "001"
                         strTemp &= "様"
                     Case "002"
@@ -621,12 +621,12 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 If myRow("irai_id").ToString() = myRow("todoke_id").ToString() Then
                     Select Case myRow("irai_print_kbn").ToString()
                         Case "1"
-                            strTemp = Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.str)), 4)
+                            strTemp = Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.Str)), 4)
                         Case "2"
-                            strTemp = Mid(CStr(BlankCheckValue(myRow("company_zip"), TypeS.str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("company_zip"), TypeS.str)), 4)
+                            strTemp = Mid(CStr(BlankCheckValue(myRow("company_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("company_zip"), TypeS.Str)), 4)
                     End Select
                 Else
-                    strTemp = Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.str)), 4)
+                    strTemp = Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.Str)), 4)
                 End If
                 BtmPrint.stringLT("〒" & strTemp, line_v + 1.0, line_h + 13.6, 7, 5.08, 0.25)
 
@@ -634,12 +634,12 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 If myRow("irai_id").ToString() = myRow("todoke_id").ToString() Then
                     Select Case myRow("irai_print_kbn").ToString()
                         Case "1"
-                            BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("irai_tel"), TypeS.str).ToString(), line_v + 2.5, line_h + 13.6, 10, 2.8, 0.3)
-                            strTemp = BlankCheckValue(myRow("irai_add1"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("irai_add2"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("irai_name2"), TypeS.str)
+                            BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("irai_tel"), TypeS.Str).ToString(), line_v + 2.5, line_h + 13.6, 10, 2.8, 0.3)
+                            strTemp = BlankCheckValue(myRow("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("irai_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("irai_name2"), TypeS.Str)
                             BtmPrint.stringLT(strTemp, line_v + 1.0, line_h + 13.9, 12, 4.7, 0.7)
                             strTemp = ""
-                            strTemp = BlankCheckValue(myRow("irai_name"), TypeS.str) + " "
-                            Select Case BlankCheckValue(myRow("irai_keisyo"), TypeS.str).ToString()
+                            strTemp = BlankCheckValue(myRow("irai_name"), TypeS.Str) + " "
+                            Select Case BlankCheckValue(myRow("irai_keisyo"), TypeS.Str).ToString()
                                 Case "001"
                                     strTemp &= "様"
                                 Case "002"
@@ -651,17 +651,17 @@ Partial Public Class Cpt_A4_laser_780_ver2
                             End Select
                             BtmPrint.stringLT(strTemp, line_v + 1.0, line_h + 14.6, 12, 4.7, 0.3)
                         Case "2"
-                            BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("company_tel"), TypeS.str).ToString(), line_v + 2.5, line_h + 13.6, 10, 2.8, 0.3)
-                            strTemp = BlankCheckValue(myRow("company_add1"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("company_add2"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("company_name"), TypeS.str)
+                            BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("company_tel"), TypeS.Str).ToString(), line_v + 2.5, line_h + 13.6, 10, 2.8, 0.3)
+                            strTemp = BlankCheckValue(myRow("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("company_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("company_name"), TypeS.Str)
                             BtmPrint.stringLT(strTemp, line_v + 1.0, line_h + 13.9, 12, 4.7, 0.7)
-                            BtmPrint.stringLT(CStr(BlankCheckValue(myRow("daihyo_name"), TypeS.str)), line_v + 1.0, line_h + 14.6, 12, 4.7, 0.3)
+                            BtmPrint.stringLT(CStr(BlankCheckValue(myRow("daihyo_name"), TypeS.Str)), line_v + 1.0, line_h + 14.6, 12, 4.7, 0.3)
                     End Select
                 Else
-                    BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("irai_tel"), TypeS.str).ToString(), line_v + 2.5, line_h + 13.6, 10, 2.8, 0.3)
-                    strTemp = BlankCheckValue(myRow("irai_add1"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("irai_add2"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("irai_name2"), TypeS.str)
+                    BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("irai_tel"), TypeS.Str).ToString(), line_v + 2.5, line_h + 13.6, 10, 2.8, 0.3)
+                    strTemp = BlankCheckValue(myRow("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("irai_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("irai_name2"), TypeS.Str)
                     BtmPrint.stringLT(strTemp, line_v + 1.0, line_h + 13.9, 12, 4.7, 0.7)
-                    strTemp = BlankCheckValue(myRow("irai_name"), TypeS.str) + " "
-                    Select Case BlankCheckValue(myRow("irai_keisyo"), TypeS.str).ToString()
+                    strTemp = BlankCheckValue(myRow("irai_name"), TypeS.Str) + " "
+                    Select Case BlankCheckValue(myRow("irai_keisyo"), TypeS.Str).ToString()
                         Case "001"
                             strTemp &= "様"
                         Case "002"
@@ -709,11 +709,11 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 qrBarcode2.Message = False
                 Select Case myRow("cool_kbn").ToString()
                     Case "1"
-                        qrBarcode2.Value = cls_ypri.CreateQrString(myRow("toiawase").ToString(), CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.str)), strReki_dt2, strReki_tm2, False, True, False, "", "")
+                        qrBarcode2.Value = cls_ypri.CreateQrString(myRow("toiawase").ToString(), CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.Str)), strReki_dt2, strReki_tm2, False, True, False, "", "")
                     Case "2"
-                        qrBarcode2.Value = cls_ypri.CreateQrString(myRow("toiawase").ToString(), CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.str)), strReki_dt2, strReki_tm2, True, False, False, "", "")
+                        qrBarcode2.Value = cls_ypri.CreateQrString(myRow("toiawase").ToString(), CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.Str)), strReki_dt2, strReki_tm2, True, False, False, "", "")
                     Case Else
-                        qrBarcode2.Value = cls_ypri.CreateQrString(myRow("toiawase").ToString(), CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.str)), strReki_dt2, strReki_tm2, False, False, False, "", "")
+                        qrBarcode2.Value = cls_ypri.CreateQrString(myRow("toiawase").ToString(), CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.Str)), strReki_dt2, strReki_tm2, False, False, False, "", "")
                 End Select
 
                 '----------------------------------
@@ -730,7 +730,7 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 ' The customer QR code is made only when all four kok parts are non-blank.
                 ' They are joined without separators. Example: "12", "34", "56" and "78" give
                 ' "CCH:01;CID:12345678;CPD::".
-                If BlankCheckValue(myRow("kok1"), TypeS.str).ToString() <> "" And BlankCheckValue(myRow("kok2"), TypeS.str).ToString() <> "" And BlankCheckValue(myRow("kok3"), TypeS.str).ToString() <> "" And BlankCheckValue(myRow("kok4"), TypeS.str).ToString() <> "" Then strKokyaku = "CCH:01;CID:" & BlankCheckValue(myRow("kok1"), TypeS.str).ToString() & BlankCheckValue(myRow("kok2"), TypeS.str).ToString() & BlankCheckValue(myRow("kok3"), TypeS.str).ToString() & BlankCheckValue(myRow("kok4"), TypeS.str).ToString() & ";CPD::"
+                If BlankCheckValue(myRow("kok1"), TypeS.Str).ToString() <> "" And BlankCheckValue(myRow("kok2"), TypeS.Str).ToString() <> "" And BlankCheckValue(myRow("kok3"), TypeS.Str).ToString() <> "" And BlankCheckValue(myRow("kok4"), TypeS.Str).ToString() <> "" Then strKokyaku = "CCH:01;CID:" & BlankCheckValue(myRow("kok1"), TypeS.Str).ToString() & BlankCheckValue(myRow("kok2"), TypeS.Str).ToString() & BlankCheckValue(myRow("kok3"), TypeS.Str).ToString() & BlankCheckValue(myRow("kok4"), TypeS.Str).ToString() & ";CPD::"
                 Dim imgKokyaku As Image
                 ' With no customer code, both the QR code and its caption are skipped.
                 If strKokyaku <> "" Then
@@ -746,10 +746,10 @@ Partial Public Class Cpt_A4_laser_780_ver2
 
                 BtmPrint.FillRoundedRectangle("品名", Brushes.Black, 7, line_v + 0.6, line_h + 15.1, 0.3, 0.7, Brushes.Black, Brushes.White, 0.1, 1)
                 strTemp = ""
-                If myRow("print_flg1").ToString() = "1" Then strTemp = BlankCheckValue(BlankCheckValue(myRow("syohin_name1"), TypeS.str) & IIf(BlankCheckValue(myRow("Syohin_su1"), TypeS.dec) = 0, "", " × " & BlankCheckValue(myRow("Syohin_su1"), TypeS.dec).ToString()), TypeS.str)
-                If myRow("print_flg2").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(BlankCheckValue(myRow("syohin_name2"), TypeS.str) & IIf(BlankCheckValue(myRow("Syohin_su2"), TypeS.dec) = 0, "", " × " & BlankCheckValue(myRow("Syohin_su2"), TypeS.dec).ToString()), TypeS.str)
-                If myRow("print_flg3").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(BlankCheckValue(myRow("syohin_name3"), TypeS.str) & IIf(BlankCheckValue(myRow("Syohin_su3"), TypeS.dec) = 0, "", " × " & BlankCheckValue(myRow("Syohin_su3"), TypeS.dec).ToString()), TypeS.str)
-                If BlankCheckValue(myRow("kogutisu"), TypeS.int) > 0 Then strTemp = strTemp & vbCrLf & "(" & BlankCheckValue(myRow("kogutisu"), TypeS.int).ToString() & " ヶ口)"
+                If myRow("print_flg1").ToString() = "1" Then strTemp = BlankCheckValue(BlankCheckValue(myRow("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(myRow("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(myRow("Syohin_su1"), TypeS.Num).ToString()), TypeS.Str)
+                If myRow("print_flg2").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(BlankCheckValue(myRow("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(myRow("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(myRow("Syohin_su2"), TypeS.Num).ToString()), TypeS.Str)
+                If myRow("print_flg3").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(BlankCheckValue(myRow("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(myRow("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(myRow("Syohin_su3"), TypeS.Num).ToString()), TypeS.Str)
+                If BlankCheckValue(myRow("kogutisu"), TypeS.Num) > 0 Then strTemp = strTemp & vbCrLf & "(" & BlankCheckValue(myRow("kogutisu"), TypeS.Num).ToString() & " ヶ口)"
                 BtmPrint.stringLT(strTemp, line_v + 1.0, line_h + 15.1, 7, 6, 0.7)
 
                 BtmPrint.FillRoundedRectangle("指定", Brushes.Black, 7, line_v + 0.6, line_h + 15.9, 1, 0.3, Brushes.Black, Brushes.White, 0.1, 1)
@@ -786,36 +786,36 @@ Partial Public Class Cpt_A4_laser_780_ver2
                     Case "2"
                         strTemp = "冷凍  "
                 End Select
-                If myRow("tekiyo_print_kbn").ToString() = "1" Then strTemp = strTemp + BlankCheckValue(myRow("tekiyo"), TypeS.str)
-                If myRow("nosi_print_kbn").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(myRow("nosi"), TypeS.str)
+                If myRow("tekiyo_print_kbn").ToString() = "1" Then strTemp = strTemp + BlankCheckValue(myRow("tekiyo"), TypeS.Str)
+                If myRow("nosi_print_kbn").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(myRow("nosi"), TypeS.Str)
                 BtmPrint.stringLT(strTemp, line_v + 1.0, line_h + 16.3, 12, 6, 0.6)
 
-                If BlankCheckValue(myRow("ukeno_print_kbn"), TypeS.str).ToString() = "1" Then BtmPrint.stringLT("受付番号:" & myRow("Denno").ToString() & "-" & myRow("sort_no").ToString(), line_v + 4.6, line_h + 17.4, 7, 4.61, 1)
+                If BlankCheckValue(myRow("ukeno_print_kbn"), TypeS.Str).ToString() = "1" Then BtmPrint.stringLT("受付番号:" & myRow("Denno").ToString() & "-" & myRow("sort_no").ToString(), line_v + 4.6, line_h + 17.4, 7, 4.61, 1)
 
-                If BlankCheckValue(myRow("haso_print_kbn"), TypeS.str).ToString() = "1" Then
+                If BlankCheckValue(myRow("haso_print_kbn"), TypeS.Str).ToString() = "1" Then
                     BtmPrint.FillRoundedRectangle("取扱", Brushes.Black, 7, line_v + 0.6, line_h + 17.0, 0.3, 0.7, Brushes.Black, Brushes.White, 0.1, 1)
-                    If BlankCheckValue(myRow("ypri_tori1"), TypeS.str).ToString() = "" And BlankCheckValue(myRow("ypri_tori2"), TypeS.str).ToString() = "" And BlankCheckValue(myRow("ypri_tori3"), TypeS.str).ToString() = "" Then
-                        BtmPrint.stringLT(BlankCheckValue(myRow("company_name"), TypeS.str).ToString() & " " & BlankCheckValue(myRow("daihyo_name"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("company_add1"), TypeS.str).ToString() & BlankCheckValue(myRow("company_add2"), TypeS.str).ToString() & vbCrLf & "Tel " & BlankCheckValue(myRow("company_tel"), TypeS.str).ToString(), line_v + 1.0, line_h + 17.0, 7, 3.8, 0.7)
+                    If BlankCheckValue(myRow("ypri_tori1"), TypeS.Str).ToString() = "" And BlankCheckValue(myRow("ypri_tori2"), TypeS.Str).ToString() = "" And BlankCheckValue(myRow("ypri_tori3"), TypeS.Str).ToString() = "" Then
+                        BtmPrint.stringLT(BlankCheckValue(myRow("company_name"), TypeS.Str).ToString() & " " & BlankCheckValue(myRow("daihyo_name"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("company_add1"), TypeS.Str).ToString() & BlankCheckValue(myRow("company_add2"), TypeS.Str).ToString() & vbCrLf & "Tel " & BlankCheckValue(myRow("company_tel"), TypeS.Str).ToString(), line_v + 1.0, line_h + 17.0, 7, 3.8, 0.7)
                     Else
-                        BtmPrint.stringLT(BlankCheckValue(myRow("ypri_tori1"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("ypri_tori2"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("ypri_tori3"), TypeS.str).ToString(), line_v + 1.0, line_h + 17.0, 7, 3.8, 0.7)
+                        BtmPrint.stringLT(BlankCheckValue(myRow("ypri_tori1"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("ypri_tori2"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("ypri_tori3"), TypeS.Str).ToString(), line_v + 1.0, line_h + 17.0, 7, 3.8, 0.7)
                     End If
                 End If
 
                 ' Only whether wakayama.dll exists beside the executable decides whether the
                 ' size field is printed; the file is not loaded here. The same test is made
                 ' again for the lower-right copy.
-                If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\wakayama.dll") Then BtmPrint.stringLT(BlankCheckValue(myRow("yprisize"), TypeS.str).ToString(), line_v + 1.1, line_h + 18.23, 13, 1.51, 0.71)
+                If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\wakayama.dll") Then BtmPrint.stringLT(BlankCheckValue(myRow("yprisize"), TypeS.Str).ToString(), line_v + 1.1, line_h + 18.23, 13, 1.51, 0.71)
 
                 Dim strSoryo, strRyokin As String
                 Dim gokei As Long
                 ' A charge of "" or "0" is left blank. The test compares strings, so only the
                 ' exact text "0" counts as zero.
-                If BlankCheckValue(myRow("soryo_print_kbn"), TypeS.str).ToString() = "1" Then
+                If BlankCheckValue(myRow("soryo_print_kbn"), TypeS.Str).ToString() = "1" Then
                     strSoryo = ""
-                    If BlankCheckValue(myRow("soryo"), TypeS.str).ToString() = "" Or BlankCheckValue(myRow("soryo"), TypeS.str).ToString() = "0" Then
+                    If BlankCheckValue(myRow("soryo"), TypeS.Str).ToString() = "" Or BlankCheckValue(myRow("soryo"), TypeS.Str).ToString() = "0" Then
                         strSoryo = ""
                     Else
-                        strSoryo = BlankCheckValue(myRow("soryo"), TypeS.str).ToString()
+                        strSoryo = BlankCheckValue(myRow("soryo"), TypeS.Str).ToString()
                     End If
                     BtmPrint.stringLT(strSoryo, line_v + 2.5, line_h + 18.23, 11, 1.51, 0.71)
                     ' The presence of ryokinprint.dll switches on the fare and the total. The
@@ -823,13 +823,13 @@ Partial Public Class Cpt_A4_laser_780_ver2
                     ' blank. Example: 800 and 200 print 1000.
                     If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\ryokinprint.dll") Then
                         strRyokin = ""
-                        If BlankCheckValue(myRow("ryokin"), TypeS.str).ToString() = "" Or BlankCheckValue(myRow("ryokin"), TypeS.str).ToString() = "0" Then
+                        If BlankCheckValue(myRow("ryokin"), TypeS.Str).ToString() = "" Or BlankCheckValue(myRow("ryokin"), TypeS.Str).ToString() = "0" Then
                             strRyokin = ""
                         Else
-                            strRyokin = BlankCheckValue(myRow("ryokin"), TypeS.str).ToString()
+                            strRyokin = BlankCheckValue(myRow("ryokin"), TypeS.Str).ToString()
                         End If
                         BtmPrint.stringLT(strRyokin, line_v + 4.3, line_h + 18.23, 11, 1.51, 0.71)
-                        gokei = CLng(BlankCheckValue(myRow("soryo"), TypeS.int) + BlankCheckValue(myRow("ryokin"), TypeS.int))
+                        gokei = CLng(BlankCheckValue(myRow("soryo"), TypeS.Num) + BlankCheckValue(myRow("ryokin"), TypeS.Num))
                         BtmPrint.stringLT(CStr(IIf(gokei = 0, "", gokei.ToString())), line_v + 6, line_h + 18.23, 11, 1.51, 0.71)
                     End If
                 End If
@@ -856,15 +856,15 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 ' shift_v, 7.3 on the BtmPrint scale. Changing shift_v moves the whole copy.
                 BtmPrint.FillRoundedRectangle("お届先", Brushes.Black, 8, line_v + 0.6 + shift_v, line_h + 12.11, 0.3, 1.3, Brushes.Black, Brushes.LightGray, 0.1, 1)
                 strTemp = ""
-                strTemp = Mid(CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.str)), 4)
+                strTemp = Mid(CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("todoke_zip"), TypeS.Str)), 4)
                 BtmPrint.stringLT("〒" & strTemp, line_v + 1.0 + shift_v, line_h + 12.11, 7, 5.51, 0.25)
-                BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("todoke_tel"), TypeS.str).ToString(), line_v + 2.5 + shift_v, line_h + 12.11, 10, 5.51, 0.3)
+                BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("todoke_tel"), TypeS.Str).ToString(), line_v + 2.5 + shift_v, line_h + 12.11, 10, 5.51, 0.3)
                 strTemp = ""
-                strTemp = BlankCheckValue(myRow("todoke_add1"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("todoke_add2"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("todoke_name2"), TypeS.str)
+                strTemp = BlankCheckValue(myRow("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("todoke_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("todoke_name2"), TypeS.Str)
                 BtmPrint.stringLT(strTemp, line_v + 1.0 + shift_v, line_h + 12.41, 12, 4.7, 0.7)
                 strTemp = ""
-                strTemp = BlankCheckValue(myRow("todoke_name"), TypeS.str) + " "
-                Select Case BlankCheckValue(myRow("todoke_keisyo"), TypeS.str).ToString()
+                strTemp = BlankCheckValue(myRow("todoke_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(myRow("todoke_keisyo"), TypeS.Str).ToString()
                     Case "001"
                         strTemp &= "様"
                     Case "002"
@@ -882,12 +882,12 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 If myRow("irai_id").ToString() = myRow("todoke_id").ToString() Then
                     Select Case myRow("irai_print_kbn").ToString()
                         Case "1"
-                            strTemp = Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.str)), 4)
+                            strTemp = Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.Str)), 4)
                         Case "2"
-                            strTemp = Mid(CStr(BlankCheckValue(myRow("company_zip"), TypeS.str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("company_zip"), TypeS.str)), 4)
+                            strTemp = Mid(CStr(BlankCheckValue(myRow("company_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("company_zip"), TypeS.Str)), 4)
                     End Select
                 Else
-                    strTemp = Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.str)), 4)
+                    strTemp = Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(myRow("irai_zip"), TypeS.Str)), 4)
                 End If
                 BtmPrint.stringLT("〒" & strTemp, line_v + 1.0 + shift_v, line_h + 13.6, 7, 5.08, 0.25)
 
@@ -895,12 +895,12 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 If myRow("irai_id").ToString() = myRow("todoke_id").ToString() Then
                     Select Case myRow("irai_print_kbn").ToString()
                         Case "1"
-                            BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("irai_tel"), TypeS.str).ToString(), line_v + 2.5 + shift_v, line_h + 13.6, 10, 2.8, 0.3)
-                            strTemp = BlankCheckValue(myRow("irai_add1"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("irai_add2"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("irai_name2"), TypeS.str)
+                            BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("irai_tel"), TypeS.Str).ToString(), line_v + 2.5 + shift_v, line_h + 13.6, 10, 2.8, 0.3)
+                            strTemp = BlankCheckValue(myRow("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("irai_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("irai_name2"), TypeS.Str)
                             BtmPrint.stringLT(strTemp, line_v + 1.0 + shift_v, line_h + 13.9, 12, 4.7, 0.7)
                             strTemp = ""
-                            strTemp = BlankCheckValue(myRow("irai_name"), TypeS.str) + " "
-                            Select Case BlankCheckValue(myRow("irai_keisyo"), TypeS.str).ToString()
+                            strTemp = BlankCheckValue(myRow("irai_name"), TypeS.Str) + " "
+                            Select Case BlankCheckValue(myRow("irai_keisyo"), TypeS.Str).ToString()
                                 Case "001"
                                     strTemp &= "様"
                                 Case "002"
@@ -912,17 +912,17 @@ Partial Public Class Cpt_A4_laser_780_ver2
                             End Select
                             BtmPrint.stringLT(strTemp, line_v + 1.0 + shift_v, line_h + 14.6, 12, 4.7, 0.3)
                         Case "2"
-                            BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("company_tel"), TypeS.str).ToString(), line_v + 2.5 + shift_v, line_h + 13.6, 10, 2.8, 0.3)
-                            strTemp = BlankCheckValue(myRow("company_add1"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("company_add2"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("company_name"), TypeS.str)
+                            BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("company_tel"), TypeS.Str).ToString(), line_v + 2.5 + shift_v, line_h + 13.6, 10, 2.8, 0.3)
+                            strTemp = BlankCheckValue(myRow("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("company_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("company_name"), TypeS.Str)
                             BtmPrint.stringLT(strTemp, line_v + 1.0 + shift_v, line_h + 13.9, 12, 4.7, 0.7)
-                            BtmPrint.stringLT(CStr(BlankCheckValue(myRow("daihyo_name"), TypeS.str)), line_v + 1.0 + shift_v, line_h + 14.6, 12, 4.7, 0.3)
+                            BtmPrint.stringLT(CStr(BlankCheckValue(myRow("daihyo_name"), TypeS.Str)), line_v + 1.0 + shift_v, line_h + 14.6, 12, 4.7, 0.3)
                     End Select
                 Else
-                    BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("irai_tel"), TypeS.str).ToString(), line_v + 2.5 + shift_v, line_h + 13.6, 10, 2.8, 0.3)
-                    strTemp = BlankCheckValue(myRow("irai_add1"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("irai_add2"), TypeS.str) + vbCrLf + BlankCheckValue(myRow("irai_name2"), TypeS.str)
+                    BtmPrint.stringLT("℡ " & BlankCheckValue(myRow("irai_tel"), TypeS.Str).ToString(), line_v + 2.5 + shift_v, line_h + 13.6, 10, 2.8, 0.3)
+                    strTemp = BlankCheckValue(myRow("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("irai_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(myRow("irai_name2"), TypeS.Str)
                     BtmPrint.stringLT(strTemp, line_v + 1.0 + shift_v, line_h + 13.9, 12, 4.7, 0.7)
-                    strTemp = BlankCheckValue(myRow("irai_name"), TypeS.str) + " "
-                    Select Case BlankCheckValue(myRow("irai_keisyo"), TypeS.str).ToString()
+                    strTemp = BlankCheckValue(myRow("irai_name"), TypeS.Str) + " "
+                    Select Case BlankCheckValue(myRow("irai_keisyo"), TypeS.Str).ToString()
                         Case "001"
                             strTemp &= "様"
                         Case "002"
@@ -938,10 +938,10 @@ Partial Public Class Cpt_A4_laser_780_ver2
 
                 BtmPrint.FillRoundedRectangle("品名", Brushes.Black, 7, line_v + 0.6 + shift_v, line_h + 15.1, 0.3, 0.7, Brushes.Black, Brushes.White, 0.1, 1)
                 strTemp = ""
-                If myRow("print_flg1").ToString() = "1" Then strTemp = BlankCheckValue(BlankCheckValue(myRow("syohin_name1"), TypeS.str) & IIf(BlankCheckValue(myRow("Syohin_su1"), TypeS.dec) = 0, "", " × " & BlankCheckValue(myRow("Syohin_su1"), TypeS.dec).ToString()), TypeS.str)
-                If myRow("print_flg2").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(BlankCheckValue(myRow("syohin_name2"), TypeS.str) & IIf(BlankCheckValue(myRow("Syohin_su2"), TypeS.dec) = 0, "", " × " & BlankCheckValue(myRow("Syohin_su2"), TypeS.dec).ToString()), TypeS.str)
-                If myRow("print_flg3").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(BlankCheckValue(myRow("syohin_name3"), TypeS.str) & IIf(BlankCheckValue(myRow("Syohin_su3"), TypeS.dec) = 0, "", " × " & BlankCheckValue(myRow("Syohin_su3"), TypeS.dec).ToString()), TypeS.str)
-                If BlankCheckValue(myRow("kogutisu"), TypeS.int) > 0 Then strTemp = strTemp & vbCrLf & "(" & BlankCheckValue(myRow("kogutisu"), TypeS.int).ToString() & " ヶ口)"
+                If myRow("print_flg1").ToString() = "1" Then strTemp = BlankCheckValue(BlankCheckValue(myRow("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(myRow("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(myRow("Syohin_su1"), TypeS.Num).ToString()), TypeS.Str)
+                If myRow("print_flg2").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(BlankCheckValue(myRow("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(myRow("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(myRow("Syohin_su2"), TypeS.Num).ToString()), TypeS.Str)
+                If myRow("print_flg3").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(BlankCheckValue(myRow("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(myRow("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(myRow("Syohin_su3"), TypeS.Num).ToString()), TypeS.Str)
+                If BlankCheckValue(myRow("kogutisu"), TypeS.Num) > 0 Then strTemp = strTemp & vbCrLf & "(" & BlankCheckValue(myRow("kogutisu"), TypeS.Num).ToString() & " ヶ口)"
                 BtmPrint.stringLT(strTemp, line_v + 1.0 + shift_v, line_h + 15.1, 7, 6, 0.7)
 
                 BtmPrint.FillRoundedRectangle("指定", Brushes.Black, 7, line_v + 0.6 + shift_v, line_h + 15.9, 1, 0.3, Brushes.Black, Brushes.White, 0.1, 1)
@@ -991,11 +991,11 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 ' Check mode also prints the note and the noshi text in this copy whatever
                 ' their print flags say.
                 If kakunin = "on" Then
-                    strTemp = strTemp + BlankCheckValue(myRow("tekiyo"), TypeS.str)
-                    strTemp = strTemp + vbCrLf + BlankCheckValue(myRow("nosi"), TypeS.str)
+                    strTemp = strTemp + BlankCheckValue(myRow("tekiyo"), TypeS.Str)
+                    strTemp = strTemp + vbCrLf + BlankCheckValue(myRow("nosi"), TypeS.Str)
                 Else
-                    If myRow("tekiyo_print_kbn").ToString() = "1" Then strTemp = strTemp + BlankCheckValue(myRow("tekiyo"), TypeS.str)
-                    If myRow("nosi_print_kbn").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(myRow("nosi"), TypeS.str)
+                    If myRow("tekiyo_print_kbn").ToString() = "1" Then strTemp = strTemp + BlankCheckValue(myRow("tekiyo"), TypeS.Str)
+                    If myRow("nosi_print_kbn").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(myRow("nosi"), TypeS.Str)
                 End If
                 BtmPrint.stringLT(strTemp, line_v + 1.0 + shift_v, line_h + 16.3, 12, 6, 0.6)
 
@@ -1004,37 +1004,37 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 If kakunin = "on" Then
                     BtmPrint.stringLT("受付番号:" & myRow("Denno").ToString() & "-" & myRow("sort_no").ToString(), line_v + 4.6 + shift_v, line_h + 17.4, 7, 4.61, 1)
                 Else
-                    If BlankCheckValue(myRow("ukeno_print_kbn"), TypeS.str).ToString() = "1" Then BtmPrint.stringLT("受付番号:" & myRow("Denno").ToString() & "-" & myRow("sort_no").ToString(), line_v + 4.6 + shift_v, line_h + 17.4, 7, 4.61, 1)
+                    If BlankCheckValue(myRow("ukeno_print_kbn"), TypeS.Str).ToString() = "1" Then BtmPrint.stringLT("受付番号:" & myRow("Denno").ToString() & "-" & myRow("sort_no").ToString(), line_v + 4.6 + shift_v, line_h + 17.4, 7, 4.61, 1)
                 End If
 
-                If BlankCheckValue(myRow("haso_print_kbn"), TypeS.str).ToString() = "1" Then
+                If BlankCheckValue(myRow("haso_print_kbn"), TypeS.Str).ToString() = "1" Then
                     BtmPrint.FillRoundedRectangle("取扱", Brushes.Black, 7, line_v + 0.6 + shift_v, line_h + 17.0, 0.3, 0.7, Brushes.Black, Brushes.White, 0.1, 1)
-                    If BlankCheckValue(myRow("ypri_tori1"), TypeS.str).ToString() = "" And BlankCheckValue(myRow("ypri_tori2"), TypeS.str).ToString() = "" And BlankCheckValue(myRow("ypri_tori3"), TypeS.str).ToString() = "" Then
-                        BtmPrint.stringLT(BlankCheckValue(myRow("company_name"), TypeS.str).ToString() & " " & BlankCheckValue(myRow("daihyo_name"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("company_add1"), TypeS.str).ToString() & BlankCheckValue(myRow("company_add2"), TypeS.str).ToString() & vbCrLf & "Tel " & BlankCheckValue(myRow("company_tel"), TypeS.str).ToString(), line_v + 1.0 + shift_v, line_h + 17.0, 7, 3.8, 0.7)
+                    If BlankCheckValue(myRow("ypri_tori1"), TypeS.Str).ToString() = "" And BlankCheckValue(myRow("ypri_tori2"), TypeS.Str).ToString() = "" And BlankCheckValue(myRow("ypri_tori3"), TypeS.Str).ToString() = "" Then
+                        BtmPrint.stringLT(BlankCheckValue(myRow("company_name"), TypeS.Str).ToString() & " " & BlankCheckValue(myRow("daihyo_name"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("company_add1"), TypeS.Str).ToString() & BlankCheckValue(myRow("company_add2"), TypeS.Str).ToString() & vbCrLf & "Tel " & BlankCheckValue(myRow("company_tel"), TypeS.Str).ToString(), line_v + 1.0 + shift_v, line_h + 17.0, 7, 3.8, 0.7)
                     Else
-                        BtmPrint.stringLT(BlankCheckValue(myRow("ypri_tori1"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("ypri_tori2"), TypeS.str).ToString() & vbCrLf & BlankCheckValue(myRow("ypri_tori3"), TypeS.str).ToString(), line_v + 1.0 + shift_v, line_h + 17.0, 7, 3.8, 0.7)
+                        BtmPrint.stringLT(BlankCheckValue(myRow("ypri_tori1"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("ypri_tori2"), TypeS.Str).ToString() & vbCrLf & BlankCheckValue(myRow("ypri_tori3"), TypeS.Str).ToString(), line_v + 1.0 + shift_v, line_h + 17.0, 7, 3.8, 0.7)
                     End If
                 End If
 
-                If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\wakayama.dll") Then BtmPrint.stringLT(BlankCheckValue(myRow("yprisize"), TypeS.str).ToString(), line_v + 1.1 + shift_v, line_h + 18.23, 13, 1.51, 0.71)
+                If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\wakayama.dll") Then BtmPrint.stringLT(BlankCheckValue(myRow("yprisize"), TypeS.Str).ToString(), line_v + 1.1 + shift_v, line_h + 18.23, 13, 1.51, 0.71)
 
-                If BlankCheckValue(myRow("soryo_print_kbn"), TypeS.str).ToString() = "1" Then
+                If BlankCheckValue(myRow("soryo_print_kbn"), TypeS.Str).ToString() = "1" Then
                     Dim strSoryo2 As String = ""
-                    If BlankCheckValue(myRow("soryo"), TypeS.str).ToString() = "" Or BlankCheckValue(myRow("soryo"), TypeS.str).ToString() = "0" Then
+                    If BlankCheckValue(myRow("soryo"), TypeS.Str).ToString() = "" Or BlankCheckValue(myRow("soryo"), TypeS.Str).ToString() = "0" Then
                         strSoryo2 = ""
                     Else
-                        strSoryo2 = BlankCheckValue(myRow("soryo"), TypeS.str).ToString()
+                        strSoryo2 = BlankCheckValue(myRow("soryo"), TypeS.Str).ToString()
                     End If
                     BtmPrint.stringLT(strSoryo2, line_v + 2.6 + shift_v, line_h + 18.23, 11, 1.51, 0.71)
                     If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\ryokinprint.dll") Then
                         Dim strRyokin2 As String = ""
-                        If BlankCheckValue(myRow("ryokin"), TypeS.str).ToString() = "" Or BlankCheckValue(myRow("ryokin"), TypeS.str).ToString() = "0" Then
+                        If BlankCheckValue(myRow("ryokin"), TypeS.Str).ToString() = "" Or BlankCheckValue(myRow("ryokin"), TypeS.Str).ToString() = "0" Then
                             strRyokin2 = ""
                         Else
-                            strRyokin2 = BlankCheckValue(myRow("ryokin"), TypeS.str).ToString()
+                            strRyokin2 = BlankCheckValue(myRow("ryokin"), TypeS.Str).ToString()
                         End If
                         BtmPrint.stringLT(strRyokin2, line_v + 4.3 + shift_v, line_h + 18.23, 11, 1.51, 0.71)
-                        Dim gokei2 As Long = CLng(BlankCheckValue(myRow("soryo"), TypeS.int) + BlankCheckValue(myRow("ryokin"), TypeS.int))
+                        Dim gokei2 As Long = CLng(BlankCheckValue(myRow("soryo"), TypeS.Num) + BlankCheckValue(myRow("ryokin"), TypeS.Num))
                         BtmPrint.stringLT(CStr(IIf(gokei2 = 0, "", gokei2.ToString())), line_v + 6 + shift_v, line_h + 18.23, 11, 1.51, 0.71)
                     End If
                 End If

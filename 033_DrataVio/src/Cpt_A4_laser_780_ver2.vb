@@ -208,21 +208,21 @@ Partial Public Class Cpt_A4_laser_780_ver2
 
                     For Each dr As System.Data.DataRow In ds1.Tables(0).Rows
                         ' Only entries for print item 146 are kept.
-                        If cmn.BlankCheckValue(dr("prtno"), cmn.TypeS.NUMERIC).ToString = "146" Then
+                        If cmn.BlankCheckValue(dr("prtno"), cmn.TypeS.Num).ToString = "146" Then
                             ' The slot order is prtno, x, y, x1, y1, wid, heig, syurui, moji,
                             ' mojisize. Readers index by position, so the order must not change.
                             Dim fixdata(9) As String
 
-                            fixdata(0) = cmn.BlankCheckValue(dr("prtno"), cmn.TypeS.NUMERIC).ToString
-                            fixdata(1) = cmn.BlankCheckValue(dr("x"), cmn.TypeS.NUMERIC).ToString
-                            fixdata(2) = cmn.BlankCheckValue(dr("y"), cmn.TypeS.NUMERIC).ToString
-                            fixdata(3) = cmn.BlankCheckValue(dr("x1"), cmn.TypeS.NUMERIC).ToString
-                            fixdata(4) = cmn.BlankCheckValue(dr("y1"), cmn.TypeS.NUMERIC).ToString
-                            fixdata(5) = cmn.BlankCheckValue(dr("wid"), cmn.TypeS.NUMERIC).ToString
-                            fixdata(6) = cmn.BlankCheckValue(dr("heig"), cmn.TypeS.NUMERIC).ToString
-                            fixdata(7) = cmn.BlankCheckValue(dr("syurui"), cmn.TypeS.NUMERIC).ToString
-                            fixdata(8) = cmn.BlankCheckValue(dr("moji"), cmn.TypeS.NUMERIC).ToString
-                            fixdata(9) = cmn.BlankCheckValue(dr("mojisize"), cmn.TypeS.NUMERIC).ToString
+                            fixdata(0) = cmn.BlankCheckValue(dr("prtno"), cmn.TypeS.Num).ToString
+                            fixdata(1) = cmn.BlankCheckValue(dr("x"), cmn.TypeS.Num).ToString
+                            fixdata(2) = cmn.BlankCheckValue(dr("y"), cmn.TypeS.Num).ToString
+                            fixdata(3) = cmn.BlankCheckValue(dr("x1"), cmn.TypeS.Num).ToString
+                            fixdata(4) = cmn.BlankCheckValue(dr("y1"), cmn.TypeS.Num).ToString
+                            fixdata(5) = cmn.BlankCheckValue(dr("wid"), cmn.TypeS.Num).ToString
+                            fixdata(6) = cmn.BlankCheckValue(dr("heig"), cmn.TypeS.Num).ToString
+                            fixdata(7) = cmn.BlankCheckValue(dr("syurui"), cmn.TypeS.Num).ToString
+                            fixdata(8) = cmn.BlankCheckValue(dr("moji"), cmn.TypeS.Num).ToString
+                            fixdata(9) = cmn.BlankCheckValue(dr("mojisize"), cmn.TypeS.Num).ToString
                             fixprintdata.Add(fixdata)
                         End If
                     Next

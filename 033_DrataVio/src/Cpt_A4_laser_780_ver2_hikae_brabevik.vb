@@ -172,23 +172,23 @@ Partial Public Class Cpt_A4_laser_780_ver2_hikae_brabevik
                 If dt.Tables.Count > 0 Then
                     For Each row As DataRow In dt.Tables(0).Rows
                         ' Only entries whose prtno is "146" are kept.
-                        If BlankCheckValue(row("prtno"), TypeS.TYPE_STRING).ToString = "146" Then
+                        If BlankCheckValue(row("prtno"), TypeS.Str).ToString = "146" Then
                             ' st(9) holds 10 elements, indexes 0 to 9, in the fixed order prtno,
                             ' x, y, x1, y1, wid, heig, syurui, moji, mojisize.
                             Dim st(9) As String
 
-                            st(0) = BlankCheckValue(row("prtno"), TypeS.TYPE_STRING).ToString
+                            st(0) = BlankCheckValue(row("prtno"), TypeS.Str).ToString
                             ' If a column is missing, an exception is thrown here and caught
                             ' below. The entries added before it stay in the list.
-                            st(1) = BlankCheckValue(row("x"), TypeS.TYPE_STRING).ToString
-                            st(2) = BlankCheckValue(row("y"), TypeS.TYPE_STRING).ToString
-                            st(3) = BlankCheckValue(row("x1"), TypeS.TYPE_STRING).ToString
-                            st(4) = BlankCheckValue(row("y1"), TypeS.TYPE_STRING).ToString
-                            st(5) = BlankCheckValue(row("wid"), TypeS.TYPE_STRING).ToString
-                            st(6) = BlankCheckValue(row("heig"), TypeS.TYPE_STRING).ToString
-                            st(7) = BlankCheckValue(row("syurui"), TypeS.TYPE_STRING).ToString
-                            st(8) = BlankCheckValue(row("moji"), TypeS.TYPE_STRING).ToString
-                            st(9) = BlankCheckValue(row("mojisize"), TypeS.TYPE_STRING).ToString
+                            st(1) = BlankCheckValue(row("x"), TypeS.Str).ToString
+                            st(2) = BlankCheckValue(row("y"), TypeS.Str).ToString
+                            st(3) = BlankCheckValue(row("x1"), TypeS.Str).ToString
+                            st(4) = BlankCheckValue(row("y1"), TypeS.Str).ToString
+                            st(5) = BlankCheckValue(row("wid"), TypeS.Str).ToString
+                            st(6) = BlankCheckValue(row("heig"), TypeS.Str).ToString
+                            st(7) = BlankCheckValue(row("syurui"), TypeS.Str).ToString
+                            st(8) = BlankCheckValue(row("moji"), TypeS.Str).ToString
+                            st(9) = BlankCheckValue(row("mojisize"), TypeS.Str).ToString
                             fixprintdata.Add(st)
                         End If
                     Next

@@ -240,9 +240,9 @@ Public Class Cpt_A4_laser_782
             Dim tmpToiawase As String = ""
             ' A blank tracking number skips every hyphenated tracking text and both Code39
             ' barcodes. The QR codes are still built from the raw toiawase value.
-            tmpToiawase = cmn.cmnModule.BlankCheckValue(drowMoto.Item("toiawase"), cmn.cmnModule.TypeS.Ｔ).ToString
+            tmpToiawase = cmn.cmnModule.BlankCheckValue(drowMoto.Item("toiawase"), cmn.cmnModule.TypeS.Str).ToString
             Dim siwakeStr As String
-            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("siwake_cd").ToString, cmn.cmnModule.TypeS.Ｔ) = "" Then
+            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("siwake_cd").ToString, cmn.cmnModule.TypeS.Str) = "" Then
                 siwakeStr = ""
             Else
                 siwakeStr = drowMoto.Item("siwake_cd").ToString
@@ -286,16 +286,16 @@ Public Class Cpt_A4_laser_782
             blListDraw.wakufillText("お届け先", Brushes.White, setxCal + 0.6, setyCal + 2.64, 1.2, 0.4, 7)
             strWork = ""
             'お届け先郵便番号
-            strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Ｔ), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Ｔ), 4)
+            strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Str), 4)
             blListDraw.stringLT(strWork, setxCal + 1.91, setyCal + 2.64, 8, 5.69, 0.3)
             strWork = ""
-            strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_add1"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_add2"), cmn.cmnModule.TypeS.Ｔ) + _
-            vbCrLf + cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_name2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_name"), cmn.cmnModule.TypeS.Ｔ) + " "
+            strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_add2"), cmn.cmnModule.TypeS.Str) + _
+            vbCrLf + cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_name2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_name"), cmn.cmnModule.TypeS.Str) + " "
             ' "001" 様, "002" 御中, "003" 先生. Any other code, blank included, falls back to 様. The
             ' same mapping is repeated in every address block and must be kept identical.
-            Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_keisyo"), cmn.cmnModule.TypeS.Ｔ)
+            Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_keisyo"), cmn.cmnModule.TypeS.Str)
                 Case "001"
                     strWork = strWork & "様"
                 Case "002"
@@ -305,16 +305,16 @@ Public Class Cpt_A4_laser_782
                 Case Else
                     strWork = strWork & "様"
             End Select
-            strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_tel"), cmn.cmnModule.TypeS.Ｔ).ToString
+            strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_tel"), cmn.cmnModule.TypeS.Str).ToString
             ' Only "0" suppresses the customer number. Blank or any other value still appends two
             ' spaces, "№" and the id.
-            Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Ｔ)
+            Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Str)
                 Case "0"
                     strWork = strWork & ""
                 Case "1"
-                    strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                    strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_id"), cmn.cmnModule.TypeS.Str).ToString
                 Case Else
-                    strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                    strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_id"), cmn.cmnModule.TypeS.Str).ToString
             End Select
             'お届け先住所・電話番号　
             blListDraw.stringLT(strWork, setxCal + 0.61, setyCal + 3.01, 9, 6.8, 2.2)
@@ -330,12 +330,12 @@ Public Class Cpt_A4_laser_782
             If drowMoto.Item("irai_id").ToString = drowMoto.Item("todoke_id").ToString Then
                 Select Case drowMoto.Item("irai_print_kbn").ToString
                     Case "1"
-                        strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Ｔ), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Ｔ), 4)
+                        strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
                     Case "2"
-                        strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_zip"), cmn.cmnModule.TypeS.Ｔ), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_zip"), cmn.cmnModule.TypeS.Ｔ), 4)
+                        strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_zip"), cmn.cmnModule.TypeS.Str), 4)
                 End Select
             Else
-                strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Ｔ), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Ｔ), 4)
+                strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
             End If
             blListDraw.stringLC(strWork, setxCal + 1.91, setyCal + 5.21, 8, 5.69, 0.3)
             strWork = ""
@@ -343,12 +343,12 @@ Public Class Cpt_A4_laser_782
             If drowMoto.Item("irai_id").ToString = drowMoto.Item("todoke_id").ToString Then
                 Select Case drowMoto.Item("irai_print_kbn").ToString
                     Case "1"
-                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add1"), cmn.cmnModule.TypeS.Ｔ).ToString & vbCrLf & _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add2"), cmn.cmnModule.TypeS.Ｔ).ToString & vbCrLf & _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name2"), cmn.cmnModule.TypeS.Ｔ).ToString & vbCrLf & _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name"), cmn.cmnModule.TypeS.Ｔ).ToString & " "
+                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add1"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add2"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name2"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name"), cmn.cmnModule.TypeS.Str).ToString & " "
 
-                        Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_keisyo"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_keisyo"), cmn.cmnModule.TypeS.Str).ToString
                             Case "001"
                                 strWork = strWork & "様"
                             Case "002"
@@ -359,31 +359,31 @@ Public Class Cpt_A4_laser_782
                                 strWork = strWork & "様"
                         End Select
 
-                        strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_tel"), cmn.cmnModule.TypeS.Ｔ).ToString
-                        Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_tel"), cmn.cmnModule.TypeS.Str).ToString
+                        Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Str).ToString
                             Case "0"
                                 strWork = strWork & ""
                             Case "1"
-                                strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                                strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Str).ToString
                             Case Else
-                                strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                                strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Str).ToString
                         End Select
                     ' The company case appends no honorific and no customer number, whatever
                     ' custno_print_kbn says.
                     Case "2"
-                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_add1"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_add2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_name"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("daihyo_name"), cmn.cmnModule.TypeS.Ｔ) + " "
-                        strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_tel"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_add2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_name"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("daihyo_name"), cmn.cmnModule.TypeS.Str) + " "
+                        strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_tel"), cmn.cmnModule.TypeS.Str).ToString
                 End Select
             Else
-                strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add1"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name"), cmn.cmnModule.TypeS.Ｔ) + " "
+                strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name"), cmn.cmnModule.TypeS.Str) + " "
 
-                Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_keisyo"), cmn.cmnModule.TypeS.Ｔ).ToString
+                Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_keisyo"), cmn.cmnModule.TypeS.Str).ToString
                     Case "001"
                         strWork = strWork & "様"
                     Case "002"
@@ -394,14 +394,14 @@ Public Class Cpt_A4_laser_782
                         strWork = strWork & "様"
                 End Select
 
-                strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_tel"), cmn.cmnModule.TypeS.Ｔ).ToString
-                Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString
+                strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_tel"), cmn.cmnModule.TypeS.Str).ToString
+                Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Str).ToString
                     Case "0"
                         strWork = strWork & ""
                     Case "1"
-                        strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Str).ToString
                     Case Else
-                        strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Str).ToString
                 End Select
             End If
             blListDraw.stringLC(strWork, setxCal + 0.61, setyCal + 5.5, 8, 7.01, 1.78)
@@ -415,16 +415,16 @@ Public Class Cpt_A4_laser_782
             If drowMoto.Item("print_flg1").ToString = "1" Then
                 ' Quantity 0 drops the suffix, so only the name prints. Quantity 3 gives "name ×
                 ' 3".
-                strWork = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(drowMoto.Item("syohin_name1"), cmn.cmnModule.TypeS.Ｔ) & _
-                                IIf(cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su1"), cmn.cmnModule.TypeS.Ｒ) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su1"), cmn.cmnModule.TypeS.Ｒ).ToString), cmn.cmnModule.TypeS.Ｔ)
+                strWork = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(drowMoto.Item("syohin_name1"), cmn.cmnModule.TypeS.Str) & _
+                                IIf(cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su1"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su1"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             If drowMoto.Item("print_flg2").ToString = "1" Then
-                strWork = strWork + vbCrLf + cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(drowMoto.Item("syohin_name2"), cmn.cmnModule.TypeS.Ｔ) & _
-                        IIf(cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su2"), cmn.cmnModule.TypeS.Ｒ) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su2"), cmn.cmnModule.TypeS.Ｒ).ToString), cmn.cmnModule.TypeS.Ｔ)
+                strWork = strWork + vbCrLf + cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(drowMoto.Item("syohin_name2"), cmn.cmnModule.TypeS.Str) & _
+                        IIf(cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su2"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su2"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             If drowMoto.Item("print_flg3").ToString = "1" Then
-                strWork = strWork + vbCrLf + cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(drowMoto.Item("syohin_name3"), cmn.cmnModule.TypeS.Ｔ) & _
-                        IIf(cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su3"), cmn.cmnModule.TypeS.Ｒ) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su3"), cmn.cmnModule.TypeS.Ｒ).ToString), cmn.cmnModule.TypeS.Ｔ)
+                strWork = strWork + vbCrLf + cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(drowMoto.Item("syohin_name3"), cmn.cmnModule.TypeS.Str) & _
+                        IIf(cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su3"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su3"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             blListDraw.stringLT(strWork, setxCal + 0.61, setyCal + 7.6, 9, 7.01, 1.0)
 
@@ -432,18 +432,18 @@ Public Class Cpt_A4_laser_782
             If drowMoto.Item("ukedt_print_kbn").ToString = "1" Then
                 ' Month and day are space-padded to two characters, so "3" prints as " 3" and
                 ' stays aligned.
-                blListDraw.stringCC(cmn.cmnModule.BlankCheckValue(drowMoto.Item("ukedt_mm"), cmn.cmnModule.TypeS.Ｔ).ToString.PadLeft(2, " "), setxCal + 5.3, setyCal + 9, 2.2, 0.5, 10)
+                blListDraw.stringCC(cmn.cmnModule.BlankCheckValue(drowMoto.Item("ukedt_mm"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(2, " "), setxCal + 5.3, setyCal + 9, 2.2, 0.5, 10)
                 '日
-                blListDraw.stringCC(cmn.cmnModule.BlankCheckValue(drowMoto.Item("ukedt_dd"), cmn.cmnModule.TypeS.Ｔ).ToString.PadLeft(2, " "), setxCal + 6.2, setyCal + 9, 2.2, 0.5, 10)
+                blListDraw.stringCC(cmn.cmnModule.BlankCheckValue(drowMoto.Item("ukedt_dd"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(2, " "), setxCal + 6.2, setyCal + 9, 2.2, 0.5, 10)
             End If
             '受付№
-            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("ukeno_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString = "1" Then
+            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("ukeno_print_kbn"), cmn.cmnModule.TypeS.Str).ToString = "1" Then
                 ' Example: Denno 123 with sort_no 2 prints "受付番号:123-2".
                 blListDraw.stringLT("受付番号:" & drowMoto.Item("Denno").ToString & "-" & drowMoto.Item("sort_no").ToString, setxCal + 4.7, setyCal + 8.57, 7, 7.01, 1.0)
             End If
 
-            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("haso_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString = "1" Then
-                blListDraw.stringLT("発送元：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_name"), cmn.cmnModule.TypeS.Ｔ).ToString & vbCrLf & cmn.cmnModule.BlankCheckValue(drowMoto.Item("daihyo_name"), cmn.cmnModule.TypeS.Ｔ).ToString & vbCrLf & "Tel " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_tel"), cmn.cmnModule.TypeS.Ｔ).ToString, setxCal + 0.6, setyCal + 8.57, 9, 4, 0.7)
+            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("haso_print_kbn"), cmn.cmnModule.TypeS.Str).ToString = "1" Then
+                blListDraw.stringLT("発送元：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_name"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & cmn.cmnModule.BlankCheckValue(drowMoto.Item("daihyo_name"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & "Tel " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_tel"), cmn.cmnModule.TypeS.Str).ToString, setxCal + 0.6, setyCal + 8.57, 9, 4, 0.7)
             End If
 
             strWork = ""
@@ -487,11 +487,11 @@ Public Class Cpt_A4_laser_782
                     strWork = "冷凍  "
             End Select
             If drowMoto.Item("tekiyo_print_kbn").ToString = "1" Then
-                strWork = strWork + cmn.cmnModule.BlankCheckValue(drowMoto.Item("tekiyo"), cmn.cmnModule.TypeS.Ｔ)
+                strWork = strWork + cmn.cmnModule.BlankCheckValue(drowMoto.Item("tekiyo"), cmn.cmnModule.TypeS.Str)
             End If
             ' The noshi text always starts on a new line, even when the notes before it are empty.
             If drowMoto.Item("nosi_print_kbn").ToString = "1" Then
-                strWork = strWork + vbCrLf + cmn.cmnModule.BlankCheckValue(drowMoto.Item("nosi"), cmn.cmnModule.TypeS.Ｔ)
+                strWork = strWork + vbCrLf + cmn.cmnModule.BlankCheckValue(drowMoto.Item("nosi"), cmn.cmnModule.TypeS.Str)
             End If
             blListDraw.stringLT(strWork, setxCal + 4.21, setyCal + 10.01, 7, 3.4, 1.0)
             'お問合せ№
@@ -509,14 +509,14 @@ Public Class Cpt_A4_laser_782
             blListDraw.wakufillText("お届け先", Brushes.White, setxCal + 8.41, setyCal + 3.61, 1.2, 0.3, 6)
             strWork = ""
             'お届け先郵便番号
-            strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Ｔ), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Ｔ), 4)
+            strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Str), 4)
             blListDraw.stringLT(strWork, setxCal + 9.7, setyCal + 3.61, 7, 5.08, 0.25)
             strWork = ""
-            strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_add1"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_add2"), cmn.cmnModule.TypeS.Ｔ) + _
-            vbCrLf + cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_name2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_name"), cmn.cmnModule.TypeS.Ｔ) + " "
-            Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_keisyo"), cmn.cmnModule.TypeS.Ｔ).ToString
+            strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_add2"), cmn.cmnModule.TypeS.Str) + _
+            vbCrLf + cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_name2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_name"), cmn.cmnModule.TypeS.Str) + " "
+            Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_keisyo"), cmn.cmnModule.TypeS.Str).ToString
                 Case "001"
                     strWork = strWork & "様"
                 Case "002"
@@ -526,14 +526,14 @@ Public Class Cpt_A4_laser_782
                 Case Else
                     strWork = strWork & "様"
             End Select
-            strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_tel"), cmn.cmnModule.TypeS.Ｔ).ToString
-            Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString
+            strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_tel"), cmn.cmnModule.TypeS.Str).ToString
+            Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Str).ToString
                 Case "0"
                     strWork = strWork & ""
                 Case "1"
-                    strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                    strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_id"), cmn.cmnModule.TypeS.Str).ToString
                 Case Else
-                    strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                    strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_id"), cmn.cmnModule.TypeS.Str).ToString
             End Select
             'お届け先住所・電話番号　
             blListDraw.stringLT(strWork, setxCal + 8.41, setyCal + 3.89, 7, 5.9, 1.51)
@@ -546,24 +546,24 @@ Public Class Cpt_A4_laser_782
             If drowMoto.Item("irai_id").ToString = drowMoto.Item("todoke_id").ToString Then
                 Select Case drowMoto.Item("irai_print_kbn").ToString
                     Case "1"
-                        strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Ｔ), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Ｔ), 4)
+                        strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
                     Case "2"
-                        strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_zip"), cmn.cmnModule.TypeS.Ｔ), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_zip"), cmn.cmnModule.TypeS.Ｔ), 4)
+                        strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_zip"), cmn.cmnModule.TypeS.Str), 4)
                 End Select
             Else
-                strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Ｔ), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Ｔ), 4)
+                strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
             End If
             blListDraw.stringLC(strWork, setxCal + 9.7, setyCal + 5.42, 7, 5.08, 0.25)
             strWork = ""
             If drowMoto.Item("irai_id").ToString = drowMoto.Item("todoke_id").ToString Then
                 Select Case drowMoto.Item("irai_print_kbn").ToString
                     Case "1"
-                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add1"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name"), cmn.cmnModule.TypeS.Ｔ) + " "
+                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name"), cmn.cmnModule.TypeS.Str) + " "
 
-                        Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_keisyo"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_keisyo"), cmn.cmnModule.TypeS.Str).ToString
                             Case "001"
                                 strWork = strWork & "様"
                             Case "002"
@@ -574,29 +574,29 @@ Public Class Cpt_A4_laser_782
                                 strWork = strWork & "様"
                         End Select
 
-                        strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_tel"), cmn.cmnModule.TypeS.Ｔ).ToString
-                        Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_tel"), cmn.cmnModule.TypeS.Str).ToString
+                        Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Str).ToString
                             Case "0"
                                 strWork = strWork & ""
                             Case "1"
-                                strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                                strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Str).ToString
                             Case Else
-                                strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                                strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Str).ToString
                         End Select
                     Case "2"
-                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_add1"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_add2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_name"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("daihyo_name"), cmn.cmnModule.TypeS.Ｔ) + " "
-                        strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_tel"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_add2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_name"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("daihyo_name"), cmn.cmnModule.TypeS.Str) + " "
+                        strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_tel"), cmn.cmnModule.TypeS.Str).ToString
                 End Select
             Else
-                strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add1"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name"), cmn.cmnModule.TypeS.Ｔ) + " "
+                strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name"), cmn.cmnModule.TypeS.Str) + " "
 
-                Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_keisyo"), cmn.cmnModule.TypeS.Ｔ).ToString
+                Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_keisyo"), cmn.cmnModule.TypeS.Str).ToString
                     Case "001"
                         strWork = strWork & "様"
                     Case "002"
@@ -607,14 +607,14 @@ Public Class Cpt_A4_laser_782
                         strWork = strWork & "様"
                 End Select
 
-                strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_tel"), cmn.cmnModule.TypeS.Ｔ).ToString
-                Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString
+                strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_tel"), cmn.cmnModule.TypeS.Str).ToString
+                Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Str).ToString
                     Case "0"
                         strWork = strWork & ""
                     Case "1"
-                        strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Str).ToString
                     Case Else
-                        strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Str).ToString
                 End Select
             End If
             blListDraw.stringLC(strWork, setxCal + 8.41, setyCal + 5.67, 7, 4.8, 1.51)
@@ -664,13 +664,13 @@ Public Class Cpt_A4_laser_782
             ' passes both False.
             Select Case drowMoto.Item("cool_kbn").ToString
                 Case "1"
-                    _cbc.Value = cls_ypri.CreateQrString(drowMoto.Item("toiawase").ToString, cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Ｔ) _
+                    _cbc.Value = cls_ypri.CreateQrString(drowMoto.Item("toiawase").ToString, cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Str) _
                                                          , _kiboDate, _kiboTime, False, True, False, "", "")
                 Case "2"
-                    _cbc.Value = cls_ypri.CreateQrString(drowMoto.Item("toiawase").ToString, cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Ｔ) _
+                    _cbc.Value = cls_ypri.CreateQrString(drowMoto.Item("toiawase").ToString, cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Str) _
                                                          , _kiboDate, _kiboTime, True, False, False, "", "")
                 Case Else
-                    _cbc.Value = cls_ypri.CreateQrString(drowMoto.Item("toiawase").ToString, cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Ｔ) _
+                    _cbc.Value = cls_ypri.CreateQrString(drowMoto.Item("toiawase").ToString, cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Str) _
                                                          , _kiboDate, _kiboTime, False, False, False, "", "")
             End Select
             Dim _img As Image = _cbc.CreateMetafile()
@@ -723,20 +723,20 @@ Public Class Cpt_A4_laser_782
                     strWork = "冷凍  "
             End Select
             If drowMoto.Item("tekiyo_print_kbn").ToString = "1" Then
-                strWork = strWork + cmn.cmnModule.BlankCheckValue(drowMoto.Item("tekiyo"), cmn.cmnModule.TypeS.Ｔ)
+                strWork = strWork + cmn.cmnModule.BlankCheckValue(drowMoto.Item("tekiyo"), cmn.cmnModule.TypeS.Str)
             End If
             If drowMoto.Item("nosi_print_kbn").ToString = "1" Then
-                strWork = strWork + vbCrLf + cmn.cmnModule.BlankCheckValue(drowMoto.Item("nosi"), cmn.cmnModule.TypeS.Ｔ)
+                strWork = strWork + vbCrLf + cmn.cmnModule.BlankCheckValue(drowMoto.Item("nosi"), cmn.cmnModule.TypeS.Str)
             End If
             blListDraw.stringLT(strWork, setxCal + 9.19, setyCal + 7.56, 7, 5.59, 1.0)
 
             '受付№
-            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("ukeno_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString = "1" Then
+            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("ukeno_print_kbn"), cmn.cmnModule.TypeS.Str).ToString = "1" Then
                 blListDraw.stringLT("受付番号:" & drowMoto.Item("Denno").ToString & "-" & drowMoto.Item("sort_no").ToString, setxCal + 12.41, setyCal + 8.57, 7, 5.59, 1.0)
             End If
 
-            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("haso_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString = "1" Then
-                blListDraw.stringLT("発送元：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_name"), cmn.cmnModule.TypeS.Ｔ).ToString & vbCrLf & cmn.cmnModule.BlankCheckValue(drowMoto.Item("daihyo_name"), cmn.cmnModule.TypeS.Ｔ).ToString & vbCrLf & "Tel " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_tel"), cmn.cmnModule.TypeS.Ｔ).ToString, setxCal + 8.41, setyCal + 8.57, 9, 4, 0.7)
+            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("haso_print_kbn"), cmn.cmnModule.TypeS.Str).ToString = "1" Then
+                blListDraw.stringLT("発送元：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_name"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & cmn.cmnModule.BlankCheckValue(drowMoto.Item("daihyo_name"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & "Tel " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_tel"), cmn.cmnModule.TypeS.Str).ToString, setxCal + 8.41, setyCal + 8.57, 9, 4, 0.7)
             End If
 
             'お問合せ№
@@ -769,14 +769,14 @@ Public Class Cpt_A4_laser_782
             blListDraw.wakufillText("お届け先", Brushes.White, setxCal + 16.9, setyCal + 1.61, 1.2, 0.3, 6)
             strWork = ""
             'お届け先郵便番号
-            strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Ｔ), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Ｔ), 4)
+            strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Str), 4)
             blListDraw.stringLT(strWork, setxCal + 18.1, setyCal + 1.61, 7, 5.51, 0.25)
             strWork = ""
-            strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_add1"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_add2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_name2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_name"), cmn.cmnModule.TypeS.Ｔ) + " "
-            Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_keisyo"), cmn.cmnModule.TypeS.Ｔ).ToString
+            strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_add2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_name2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_name"), cmn.cmnModule.TypeS.Str) + " "
+            Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_keisyo"), cmn.cmnModule.TypeS.Str).ToString
                 Case "001"
                     strWork = strWork & "様"
                 Case "002"
@@ -786,14 +786,14 @@ Public Class Cpt_A4_laser_782
                 Case Else
                     strWork = strWork & "様"
             End Select
-            strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_tel"), cmn.cmnModule.TypeS.Ｔ).ToString
-            Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString
+            strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_tel"), cmn.cmnModule.TypeS.Str).ToString
+            Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Str).ToString
                 Case "0"
                     strWork = strWork & ""
                 Case "1"
-                    strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                    strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_id"), cmn.cmnModule.TypeS.Str).ToString
                 Case Else
-                    strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                    strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_id"), cmn.cmnModule.TypeS.Str).ToString
             End Select
             'お届け先住所・電話番号
             blListDraw.stringLT(strWork, setxCal + 16.91, setyCal + 1.92, 7, 6.3, 1.51)
@@ -806,12 +806,12 @@ Public Class Cpt_A4_laser_782
             If drowMoto.Item("irai_id").ToString = drowMoto.Item("todoke_id").ToString Then
                 Select Case drowMoto.Item("irai_print_kbn").ToString
                     Case "1"
-                        strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Ｔ), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Ｔ), 4)
+                        strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
                     Case "2"
-                        strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_zip"), cmn.cmnModule.TypeS.Ｔ), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_zip"), cmn.cmnModule.TypeS.Ｔ), 4)
+                        strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_zip"), cmn.cmnModule.TypeS.Str), 4)
                 End Select
             Else
-                strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Ｔ), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Ｔ), 4)
+                strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
             End If
             blListDraw.stringLC(strWork, setxCal + 18.1, setyCal + 3.44, 7, 5.51, 0.25)
             strWork = ""
@@ -819,12 +819,12 @@ Public Class Cpt_A4_laser_782
             If drowMoto.Item("irai_id").ToString = drowMoto.Item("todoke_id").ToString Then
                 Select Case drowMoto.Item("irai_print_kbn").ToString
                     Case "1"
-                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add1"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name"), cmn.cmnModule.TypeS.Ｔ) + " "
+                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name"), cmn.cmnModule.TypeS.Str) + " "
 
-                        Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_keisyo"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_keisyo"), cmn.cmnModule.TypeS.Str).ToString
                             Case "001"
                                 strWork = strWork & "様"
                             Case "002"
@@ -835,29 +835,29 @@ Public Class Cpt_A4_laser_782
                                 strWork = strWork & "様"
                         End Select
 
-                        strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_tel"), cmn.cmnModule.TypeS.Ｔ).ToString
-                        Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_tel"), cmn.cmnModule.TypeS.Str).ToString
+                        Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Str).ToString
                             Case "0"
                                 strWork = strWork & ""
                             Case "1"
-                                strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                                strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Str).ToString
                             Case Else
-                                strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                                strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Str).ToString
                         End Select
 
                     Case "2"
-                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_add1"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_add2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_name"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("daihyo_name"), cmn.cmnModule.TypeS.Ｔ) + " "
-                        strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_tel"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_add2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_name"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("daihyo_name"), cmn.cmnModule.TypeS.Str) + " "
+                        strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_tel"), cmn.cmnModule.TypeS.Str).ToString
                 End Select
             Else
-                strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add1"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name"), cmn.cmnModule.TypeS.Ｔ) + " "
-                Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_keisyo"), cmn.cmnModule.TypeS.Ｔ).ToString
+                strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name"), cmn.cmnModule.TypeS.Str) + " "
+                Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_keisyo"), cmn.cmnModule.TypeS.Str).ToString
                     Case "001"
                         strWork = strWork & "様"
                     Case "002"
@@ -868,14 +868,14 @@ Public Class Cpt_A4_laser_782
                         strWork = strWork & "様"
                 End Select
 
-                strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_tel"), cmn.cmnModule.TypeS.Ｔ).ToString
-                Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString
+                strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_tel"), cmn.cmnModule.TypeS.Str).ToString
+                Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Str).ToString
                     Case "0"
                         strWork = strWork & ""
                     Case "1"
-                        strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Str).ToString
                     Case Else
-                        strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Str).ToString
                 End Select
             End If
             '依頼主住所・依頼主電話番号　
@@ -923,13 +923,13 @@ Public Class Cpt_A4_laser_782
             _cbc4.Message = False
             Select Case drowMoto.Item("cool_kbn").ToString
                 Case "1"
-                    _cbc4.Value = cls_ypri.CreateQrString(drowMoto.Item("toiawase").ToString, cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Ｔ) _
+                    _cbc4.Value = cls_ypri.CreateQrString(drowMoto.Item("toiawase").ToString, cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Str) _
                                                           , _kiboDate1, _kiboTime1, False, True, False, "", "")
                 Case "2"
-                    _cbc4.Value = cls_ypri.CreateQrString(drowMoto.Item("toiawase").ToString, cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Ｔ) _
+                    _cbc4.Value = cls_ypri.CreateQrString(drowMoto.Item("toiawase").ToString, cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Str) _
                                                           , _kiboDate1, _kiboTime1, True, False, False, "", "")
                 Case Else
-                    _cbc4.Value = cls_ypri.CreateQrString(drowMoto.Item("toiawase").ToString, cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Ｔ) _
+                    _cbc4.Value = cls_ypri.CreateQrString(drowMoto.Item("toiawase").ToString, cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Str) _
                                                           , _kiboDate1, _kiboTime1, False, False, False, "", "")
             End Select
             Dim _img4 As Image = _cbc4.CreateMetafile()
@@ -945,16 +945,16 @@ Public Class Cpt_A4_laser_782
             strWork = ""
 
             If drowMoto.Item("print_flg1").ToString = "1" Then
-                strWork = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(drowMoto.Item("syohin_name1"), cmn.cmnModule.TypeS.Ｔ) & _
-                    IIf(cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su1"), cmn.cmnModule.TypeS.Ｒ) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su1"), cmn.cmnModule.TypeS.Ｒ).ToString), cmn.cmnModule.TypeS.Ｔ)
+                strWork = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(drowMoto.Item("syohin_name1"), cmn.cmnModule.TypeS.Str) & _
+                    IIf(cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su1"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su1"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             If drowMoto.Item("print_flg2").ToString = "1" Then
-                strWork = strWork + vbCrLf + cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(drowMoto.Item("syohin_name2"), cmn.cmnModule.TypeS.Ｔ) & _
-                    IIf(cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su2"), cmn.cmnModule.TypeS.Ｒ) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su2"), cmn.cmnModule.TypeS.Ｒ).ToString), cmn.cmnModule.TypeS.Ｔ)
+                strWork = strWork + vbCrLf + cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(drowMoto.Item("syohin_name2"), cmn.cmnModule.TypeS.Str) & _
+                    IIf(cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su2"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su2"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             If drowMoto.Item("print_flg3").ToString = "1" Then
-                strWork = strWork + vbCrLf + cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(drowMoto.Item("syohin_name3"), cmn.cmnModule.TypeS.Ｔ) & _
-                    IIf(cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su3"), cmn.cmnModule.TypeS.Ｒ) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su3"), cmn.cmnModule.TypeS.Ｒ).ToString), cmn.cmnModule.TypeS.Ｔ)
+                strWork = strWork + vbCrLf + cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(drowMoto.Item("syohin_name3"), cmn.cmnModule.TypeS.Str) & _
+                    IIf(cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su3"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su3"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
 
             blListDraw.stringLT(strWork, setxCal + 17.71, setyCal + 5.3, 7, 5.59, 0.7)
@@ -1001,32 +1001,32 @@ Public Class Cpt_A4_laser_782
                     strWork = "冷凍  "
             End Select
             If drowMoto.Item("tekiyo_print_kbn").ToString = "1" Then
-                strWork = strWork + cmn.cmnModule.BlankCheckValue(drowMoto.Item("tekiyo"), cmn.cmnModule.TypeS.Ｔ)
+                strWork = strWork + cmn.cmnModule.BlankCheckValue(drowMoto.Item("tekiyo"), cmn.cmnModule.TypeS.Str)
             End If
             If drowMoto.Item("nosi_print_kbn").ToString = "1" Then
-                strWork = strWork + vbCrLf + cmn.cmnModule.BlankCheckValue(drowMoto.Item("nosi"), cmn.cmnModule.TypeS.Ｔ)
+                strWork = strWork + vbCrLf + cmn.cmnModule.BlankCheckValue(drowMoto.Item("nosi"), cmn.cmnModule.TypeS.Str)
             End If
             blListDraw.stringLT(strWork, setxCal + 17.71, setyCal + 6.28, 7, 4.61, 0.7)
 
             '受付№
-            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("ukeno_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString = "1" Then
+            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("ukeno_print_kbn"), cmn.cmnModule.TypeS.Str).ToString = "1" Then
                 blListDraw.stringLT("受付番号:" & drowMoto.Item("Denno").ToString & "-" & drowMoto.Item("sort_no").ToString, setxCal + 20.91, setyCal + 6.9, 7, 4.61, 1.0)
             End If
 
-            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("haso_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString = "1" Then
-                blListDraw.stringLT("発送元：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_name"), cmn.cmnModule.TypeS.Ｔ).ToString & vbCrLf & cmn.cmnModule.BlankCheckValue(drowMoto.Item("daihyo_name"), cmn.cmnModule.TypeS.Ｔ).ToString & vbCrLf & "Tel " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_tel"), cmn.cmnModule.TypeS.Ｔ).ToString, setxCal + 16.91, setyCal + 6.9, 9, 4, 0.7)
+            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("haso_print_kbn"), cmn.cmnModule.TypeS.Str).ToString = "1" Then
+                blListDraw.stringLT("発送元：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_name"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & cmn.cmnModule.BlankCheckValue(drowMoto.Item("daihyo_name"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & "Tel " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_tel"), cmn.cmnModule.TypeS.Str).ToString, setxCal + 16.91, setyCal + 6.9, 9, 4, 0.7)
             End If
 
             '★送料表示----------------------------------------------------
-            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("soryo_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString = "1" Then
+            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("soryo_print_kbn"), cmn.cmnModule.TypeS.Str).ToString = "1" Then
                 Dim soryoStr As String = ""
                 ' A blank or "0" fee prints nothing. Any other value prints as stored, with no
                 ' separators; 1200 prints "1200".
-                If cmn.cmnModule.BlankCheckValue(drowMoto.Item("soryo"), cmn.cmnModule.TypeS.Ｔ).ToString = "" _
-                    Or cmn.cmnModule.BlankCheckValue(drowMoto.Item("soryo"), cmn.cmnModule.TypeS.Ｔ).ToString = "0" Then
+                If cmn.cmnModule.BlankCheckValue(drowMoto.Item("soryo"), cmn.cmnModule.TypeS.Str).ToString = "" _
+                    Or cmn.cmnModule.BlankCheckValue(drowMoto.Item("soryo"), cmn.cmnModule.TypeS.Str).ToString = "0" Then
                     soryoStr = ""
                 Else
-                    soryoStr = cmn.cmnModule.BlankCheckValue(drowMoto.Item("soryo"), cmn.cmnModule.TypeS.Ｔ).ToString
+                    soryoStr = cmn.cmnModule.BlankCheckValue(drowMoto.Item("soryo"), cmn.cmnModule.TypeS.Str).ToString
                 End If
 
                 blListDraw.stringLT(soryoStr, setxCal + 18.88, setyCal + 8.63, 11, 1.51, 0.71)
@@ -1060,14 +1060,14 @@ Public Class Cpt_A4_laser_782
             blListDraw.wakufillText("お届け先", Brushes.White, setxCal + 16.91, setyCal + 12.11, 1.2, 0.3, 6)
             strWork = ""
             'お届け先郵便番号
-            strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Ｔ), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Ｔ), 4)
+            strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_zip"), cmn.cmnModule.TypeS.Str), 4)
             blListDraw.stringLT(strWork, setxCal + 18.19, setyCal + 12.11, 7, 5.51, 0.25)
             strWork = ""
-            strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_add1"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_add2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_name2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_name"), cmn.cmnModule.TypeS.Ｔ) + " "
-            Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_keisyo"), cmn.cmnModule.TypeS.Ｔ).ToString
+            strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_add2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_name2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_name"), cmn.cmnModule.TypeS.Str) + " "
+            Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_keisyo"), cmn.cmnModule.TypeS.Str).ToString
                 Case "001"
                     strWork = strWork & "様"
                 Case "002"
@@ -1077,14 +1077,14 @@ Public Class Cpt_A4_laser_782
                 Case Else
                     strWork = strWork & "様"
             End Select
-            strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_tel"), cmn.cmnModule.TypeS.Ｔ).ToString
-            Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString
+            strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_tel"), cmn.cmnModule.TypeS.Str).ToString
+            Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Str).ToString
                 Case "0"
                     strWork = strWork & ""
                 Case "1"
-                    strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                    strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_id"), cmn.cmnModule.TypeS.Str).ToString
                 Case Else
-                    strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                    strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_id"), cmn.cmnModule.TypeS.Str).ToString
             End Select
             'お届け先住所・電話番号
             blListDraw.stringLT(strWork, setxCal + 16.91, setyCal + 12.42, 7, 6.3, 1.51)
@@ -1097,12 +1097,12 @@ Public Class Cpt_A4_laser_782
             If drowMoto.Item("irai_id").ToString = drowMoto.Item("todoke_id").ToString Then
                 Select Case drowMoto.Item("irai_print_kbn").ToString
                     Case "1"
-                        strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Ｔ), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Ｔ), 4)
+                        strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
                     Case "2"
-                        strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_zip"), cmn.cmnModule.TypeS.Ｔ), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_zip"), cmn.cmnModule.TypeS.Ｔ), 4)
+                        strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_zip"), cmn.cmnModule.TypeS.Str), 4)
                 End Select
             Else
-                strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Ｔ), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Ｔ), 4)
+                strWork = Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
             End If
             blListDraw.stringLC(strWork, setxCal + 18.19, setyCal + 13.94, 7, 5.51, 0.25)
             strWork = ""
@@ -1110,12 +1110,12 @@ Public Class Cpt_A4_laser_782
             If drowMoto.Item("irai_id").ToString = drowMoto.Item("todoke_id").ToString Then
                 Select Case drowMoto.Item("irai_print_kbn").ToString
                     Case "1"
-                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add1"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name"), cmn.cmnModule.TypeS.Ｔ) + " "
+                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name"), cmn.cmnModule.TypeS.Str) + " "
 
-                        Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_keisyo"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_keisyo"), cmn.cmnModule.TypeS.Str).ToString
                             Case "001"
                                 strWork = strWork & "様"
                             Case "002"
@@ -1126,29 +1126,29 @@ Public Class Cpt_A4_laser_782
                                 strWork = strWork & "様"
                         End Select
 
-                        strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_tel"), cmn.cmnModule.TypeS.Ｔ).ToString
-                        Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_tel"), cmn.cmnModule.TypeS.Str).ToString
+                        Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Str).ToString
                             Case "0"
                                 strWork = strWork & ""
                             Case "1"
-                                strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                                strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Str).ToString
                             Case Else
-                                strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                                strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Str).ToString
                         End Select
 
                     Case "2"
-                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_add1"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_add2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_name"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("daihyo_name"), cmn.cmnModule.TypeS.Ｔ) + " "
-                        strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_tel"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_add2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_name"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("daihyo_name"), cmn.cmnModule.TypeS.Str) + " "
+                        strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_tel"), cmn.cmnModule.TypeS.Str).ToString
                 End Select
             Else
-                strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add1"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name"), cmn.cmnModule.TypeS.Ｔ) + " "
-                Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_keisyo"), cmn.cmnModule.TypeS.Ｔ).ToString
+                strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name"), cmn.cmnModule.TypeS.Str) + " "
+                Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_keisyo"), cmn.cmnModule.TypeS.Str).ToString
                     Case "001"
                         strWork = strWork & "様"
                     Case "002"
@@ -1159,14 +1159,14 @@ Public Class Cpt_A4_laser_782
                         strWork = strWork & "様"
                 End Select
 
-                strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_tel"), cmn.cmnModule.TypeS.Ｔ).ToString
-                Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString
+                strWork = strWork & vbCrLf & "TEL：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_tel"), cmn.cmnModule.TypeS.Str).ToString
+                Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("custno_print_kbn"), cmn.cmnModule.TypeS.Str).ToString
                     Case "0"
                         strWork = strWork & ""
                     Case "1"
-                        strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Str).ToString
                     Case Else
-                        strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        strWork = strWork & "  №" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_id"), cmn.cmnModule.TypeS.Str).ToString
                 End Select
             End If
             blListDraw.stringLC(strWork, setxCal + 16.91, setyCal + 14.2, 7, 6.31, 1.51)
@@ -1177,16 +1177,16 @@ Public Class Cpt_A4_laser_782
             strWork = ""
 
             If drowMoto.Item("print_flg1").ToString = "1" Then
-                strWork = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(drowMoto.Item("syohin_name1"), cmn.cmnModule.TypeS.Ｔ) & _
-                    IIf(cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su1"), cmn.cmnModule.TypeS.Ｒ) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su1"), cmn.cmnModule.TypeS.Ｒ).ToString), cmn.cmnModule.TypeS.Ｔ)
+                strWork = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(drowMoto.Item("syohin_name1"), cmn.cmnModule.TypeS.Str) & _
+                    IIf(cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su1"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su1"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             If drowMoto.Item("print_flg2").ToString = "1" Then
-                strWork = strWork + vbCrLf + cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(drowMoto.Item("syohin_name2"), cmn.cmnModule.TypeS.Ｔ) & _
-                    IIf(cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su2"), cmn.cmnModule.TypeS.Ｒ) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su2"), cmn.cmnModule.TypeS.Ｒ).ToString), cmn.cmnModule.TypeS.Ｔ)
+                strWork = strWork + vbCrLf + cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(drowMoto.Item("syohin_name2"), cmn.cmnModule.TypeS.Str) & _
+                    IIf(cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su2"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su2"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
             If drowMoto.Item("print_flg3").ToString = "1" Then
-                strWork = strWork + vbCrLf + cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(drowMoto.Item("syohin_name3"), cmn.cmnModule.TypeS.Ｔ) & _
-                    IIf(cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su3"), cmn.cmnModule.TypeS.Ｒ) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su3"), cmn.cmnModule.TypeS.Ｒ).ToString), cmn.cmnModule.TypeS.Ｔ)
+                strWork = strWork + vbCrLf + cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(drowMoto.Item("syohin_name3"), cmn.cmnModule.TypeS.Str) & _
+                    IIf(cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su3"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("Syohin_su3"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
             End If
 
             blListDraw.stringLT(strWork, setxCal + 17.71, setyCal + 15.78, 7, 5.59, 0.7)
@@ -1233,31 +1233,31 @@ Public Class Cpt_A4_laser_782
                     strWork = "冷凍  "
             End Select
             If drowMoto.Item("tekiyo_print_kbn").ToString = "1" Then
-                strWork = strWork + cmn.cmnModule.BlankCheckValue(drowMoto.Item("tekiyo"), cmn.cmnModule.TypeS.Ｔ)
+                strWork = strWork + cmn.cmnModule.BlankCheckValue(drowMoto.Item("tekiyo"), cmn.cmnModule.TypeS.Str)
             End If
             If drowMoto.Item("nosi_print_kbn").ToString = "1" Then
-                strWork = strWork + vbCrLf + cmn.cmnModule.BlankCheckValue(drowMoto.Item("nosi"), cmn.cmnModule.TypeS.Ｔ)
+                strWork = strWork + vbCrLf + cmn.cmnModule.BlankCheckValue(drowMoto.Item("nosi"), cmn.cmnModule.TypeS.Str)
             End If
             blListDraw.stringLT(strWork, setxCal + 17.71, setyCal + 16.78, 7, 4.61, 0.7)
 
             '受付№
-            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("ukeno_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString = "1" Then
+            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("ukeno_print_kbn"), cmn.cmnModule.TypeS.Str).ToString = "1" Then
                 blListDraw.stringLT("受付番号:" & drowMoto.Item("Denno").ToString & "-" & drowMoto.Item("sort_no").ToString, setxCal + 20.91, setyCal + 17.4, 7, 4.61, 1.0)
             End If
 
-            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("haso_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString = "1" Then
-                blListDraw.stringLT("発送元：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_name"), cmn.cmnModule.TypeS.Ｔ).ToString & vbCrLf & cmn.cmnModule.BlankCheckValue(drowMoto.Item("daihyo_name"), cmn.cmnModule.TypeS.Ｔ).ToString & vbCrLf & "Tel " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_tel"), cmn.cmnModule.TypeS.Ｔ).ToString, setxCal + 16.91, setyCal + 17.4, 9, 4, 0.7)
+            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("haso_print_kbn"), cmn.cmnModule.TypeS.Str).ToString = "1" Then
+                blListDraw.stringLT("発送元：" & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_name"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & cmn.cmnModule.BlankCheckValue(drowMoto.Item("daihyo_name"), cmn.cmnModule.TypeS.Str).ToString & vbCrLf & "Tel " & cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_tel"), cmn.cmnModule.TypeS.Str).ToString, setxCal + 16.91, setyCal + 17.4, 9, 4, 0.7)
             End If
 
             '★送料表示----------------------------------------------------
-            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("soryo_print_kbn"), cmn.cmnModule.TypeS.Ｔ).ToString = "1" Then
+            If cmn.cmnModule.BlankCheckValue(drowMoto.Item("soryo_print_kbn"), cmn.cmnModule.TypeS.Str).ToString = "1" Then
                 Dim soryoStr As String = ""
                 ' Same fee rule as the upper right part: blank or "0" prints nothing.
-                If cmn.cmnModule.BlankCheckValue(drowMoto.Item("soryo"), cmn.cmnModule.TypeS.Ｔ).ToString = "" _
-                    Or cmn.cmnModule.BlankCheckValue(drowMoto.Item("soryo"), cmn.cmnModule.TypeS.Ｔ).ToString = "0" Then
+                If cmn.cmnModule.BlankCheckValue(drowMoto.Item("soryo"), cmn.cmnModule.TypeS.Str).ToString = "" _
+                    Or cmn.cmnModule.BlankCheckValue(drowMoto.Item("soryo"), cmn.cmnModule.TypeS.Str).ToString = "0" Then
                     soryoStr = ""
                 Else
-                    soryoStr = cmn.cmnModule.BlankCheckValue(drowMoto.Item("soryo"), cmn.cmnModule.TypeS.Ｔ).ToString
+                    soryoStr = cmn.cmnModule.BlankCheckValue(drowMoto.Item("soryo"), cmn.cmnModule.TypeS.Str).ToString
                 End If
 
                 blListDraw.stringLT(soryoStr, setxCal + 18.88, setyCal + 19.23, 11, 1.51, 0.71)
@@ -1282,12 +1282,12 @@ Public Class Cpt_A4_laser_782
             If drowMoto.Item("irai_id").ToString = drowMoto.Item("todoke_id").ToString Then
                 Select Case drowMoto.Item("irai_print_kbn").ToString
                     Case "1"
-                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Str).ToString
                     Case "2"
-                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_zip"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_zip"), cmn.cmnModule.TypeS.Str).ToString
                 End Select
             Else
-                strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Ｔ).ToString
+                strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_zip"), cmn.cmnModule.TypeS.Str).ToString
             End If
             ' Every rotated item resets first, because TranslateTransform and RotateTransform add
             ' onto the transform already set; without the reset each offset would stack on the one
@@ -1350,15 +1350,15 @@ Public Class Cpt_A4_laser_782
             If drowMoto.Item("irai_id").ToString = drowMoto.Item("todoke_id").ToString Then
                 Select Case drowMoto.Item("irai_print_kbn").ToString
                     Case "1"
-                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add1"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                                 cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add2"), cmn.cmnModule.TypeS.Ｔ)
+                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                                 cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add2"), cmn.cmnModule.TypeS.Str)
                     Case "2"
-                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_add1"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_add2"), cmn.cmnModule.TypeS.Ｔ)
+                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_add2"), cmn.cmnModule.TypeS.Str)
                 End Select
             Else
-                strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add1"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add2"), cmn.cmnModule.TypeS.Ｔ)
+                strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                    cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_add2"), cmn.cmnModule.TypeS.Str)
             End If
             ' Sender address, rotated, at 12 + 130 = 142 mm across and -13 + 145 = 132 mm down
             ' before margins. Only the two address lines are used here; the names follow in their
@@ -1377,9 +1377,9 @@ Public Class Cpt_A4_laser_782
             If drowMoto.Item("irai_id").ToString = drowMoto.Item("todoke_id").ToString Then
                 Select Case drowMoto.Item("irai_print_kbn").ToString
                     Case "1"
-                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                        cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name"), cmn.cmnModule.TypeS.Ｔ) + " "
-                        Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_keisyo"), cmn.cmnModule.TypeS.Ｔ).ToString
+                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                        cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name"), cmn.cmnModule.TypeS.Str) + " "
+                        Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_keisyo"), cmn.cmnModule.TypeS.Str).ToString
                             Case "001"
                                 strWork = strWork & "様"
                             Case "002"
@@ -1390,13 +1390,13 @@ Public Class Cpt_A4_laser_782
                                 strWork = strWork & "様"
                         End Select
                     Case "2"
-                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_name"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("daihyo_name"), cmn.cmnModule.TypeS.Ｔ) + " "
+                        strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("company_name"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                            cmn.cmnModule.BlankCheckValue(drowMoto.Item("daihyo_name"), cmn.cmnModule.TypeS.Str) + " "
                 End Select
             Else
-                strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name2"), cmn.cmnModule.TypeS.Ｔ) + vbCrLf + _
-                cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name"), cmn.cmnModule.TypeS.Ｔ) + " "
-                Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_keisyo"), cmn.cmnModule.TypeS.Ｔ).ToString
+                strWork = cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name2"), cmn.cmnModule.TypeS.Str) + vbCrLf + _
+                cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_name"), cmn.cmnModule.TypeS.Str) + " "
+                Select Case cmn.cmnModule.BlankCheckValue(drowMoto.Item("irai_keisyo"), cmn.cmnModule.TypeS.Str).ToString
                     Case "001"
                         strWork = strWork & "様"
                     Case "002"
@@ -1423,7 +1423,7 @@ Public Class Cpt_A4_laser_782
             e.Graphics.RotateTransform(90)
 
             'お届け先名
-            blListDraw.stringLC(cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_name"), cmn.cmnModule.TypeS.Ｔ).ToString, 0, 0, 12, 6, 0.9)
+            blListDraw.stringLC(cmn.cmnModule.BlankCheckValue(drowMoto.Item("todoke_name"), cmn.cmnModule.TypeS.Str).ToString, 0, 0, 12, 6, 0.9)
             ' Rotated tracking number, drawn only when tmpToiawase is non-blank. It needs the same
             ' 12-character length as the other hyphenated copies.
             If tmpToiawase <> "" Then

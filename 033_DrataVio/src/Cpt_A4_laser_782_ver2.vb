@@ -181,20 +181,20 @@ Partial Public Class Cpt_A4_laser_782_ver2
                     '値セット
                     For Each r As DataRow In ds.Tables(0).Rows
                         ' Only rows whose prtno is "147" are kept.
-                        If BlankCheckValue(r.Item("prtno"), TypeS.StringType).ToString = "147" Then
+                        If BlankCheckValue(r.Item("prtno"), TypeS.Str).ToString = "147" Then
                             ' Ten slots, indexes 0 to 9. The column order here is the index order
                             ' stored in fixprintdata.
                             Dim data(9) As String
-                            data(0) = BlankCheckValue(r.Item("prtno"), TypeS.StringType).ToString
-                            data(1) = BlankCheckValue(r.Item("x"), TypeS.StringType).ToString
-                            data(2) = BlankCheckValue(r.Item("y"), TypeS.StringType).ToString
-                            data(3) = BlankCheckValue(r.Item("x1"), TypeS.StringType).ToString
-                            data(4) = BlankCheckValue(r.Item("y1"), TypeS.StringType).ToString
-                            data(5) = BlankCheckValue(r.Item("wid"), TypeS.StringType).ToString
-                            data(6) = BlankCheckValue(r.Item("heig"), TypeS.StringType).ToString
-                            data(7) = BlankCheckValue(r.Item("syurui"), TypeS.StringType).ToString
-                            data(8) = BlankCheckValue(r.Item("moji"), TypeS.StringType).ToString
-                            data(9) = BlankCheckValue(r.Item("mojisize"), TypeS.StringType).ToString
+                            data(0) = BlankCheckValue(r.Item("prtno"), TypeS.Str).ToString
+                            data(1) = BlankCheckValue(r.Item("x"), TypeS.Str).ToString
+                            data(2) = BlankCheckValue(r.Item("y"), TypeS.Str).ToString
+                            data(3) = BlankCheckValue(r.Item("x1"), TypeS.Str).ToString
+                            data(4) = BlankCheckValue(r.Item("y1"), TypeS.Str).ToString
+                            data(5) = BlankCheckValue(r.Item("wid"), TypeS.Str).ToString
+                            data(6) = BlankCheckValue(r.Item("heig"), TypeS.Str).ToString
+                            data(7) = BlankCheckValue(r.Item("syurui"), TypeS.Str).ToString
+                            data(8) = BlankCheckValue(r.Item("moji"), TypeS.Str).ToString
+                            data(9) = BlankCheckValue(r.Item("mojisize"), TypeS.Str).ToString
                             fixprintdata.Add(data)
                         End If
                     Next
@@ -210,18 +210,18 @@ Partial Public Class Cpt_A4_laser_782_ver2
                 If ds.Tables.Count > 0 Then
                     '値セット
                     For Each r As DataRow In ds.Tables(0).Rows
-                        If BlankCheckValue(r.Item("prtno"), TypeS.StringType).ToString = "147" Then
+                        If BlankCheckValue(r.Item("prtno"), TypeS.Str).ToString = "147" Then
                             Dim data(9) As String
-                            data(0) = BlankCheckValue(r.Item("prtno"), TypeS.StringType).ToString
-                            data(1) = BlankCheckValue(r.Item("x"), TypeS.StringType).ToString
-                            data(2) = BlankCheckValue(r.Item("y"), TypeS.StringType).ToString
-                            data(3) = BlankCheckValue(r.Item("x1"), TypeS.StringType).ToString
-                            data(4) = BlankCheckValue(r.Item("y1"), TypeS.StringType).ToString
-                            data(5) = BlankCheckValue(r.Item("wid"), TypeS.StringType).ToString
-                            data(6) = BlankCheckValue(r.Item("heig"), TypeS.StringType).ToString
-                            data(7) = BlankCheckValue(r.Item("syurui"), TypeS.StringType).ToString
-                            data(8) = BlankCheckValue(r.Item("moji"), TypeS.StringType).ToString
-                            data(9) = BlankCheckValue(r.Item("mojisize"), TypeS.StringType).ToString
+                            data(0) = BlankCheckValue(r.Item("prtno"), TypeS.Str).ToString
+                            data(1) = BlankCheckValue(r.Item("x"), TypeS.Str).ToString
+                            data(2) = BlankCheckValue(r.Item("y"), TypeS.Str).ToString
+                            data(3) = BlankCheckValue(r.Item("x1"), TypeS.Str).ToString
+                            data(4) = BlankCheckValue(r.Item("y1"), TypeS.Str).ToString
+                            data(5) = BlankCheckValue(r.Item("wid"), TypeS.Str).ToString
+                            data(6) = BlankCheckValue(r.Item("heig"), TypeS.Str).ToString
+                            data(7) = BlankCheckValue(r.Item("syurui"), TypeS.Str).ToString
+                            data(8) = BlankCheckValue(r.Item("moji"), TypeS.Str).ToString
+                            data(9) = BlankCheckValue(r.Item("mojisize"), TypeS.Str).ToString
                             fixprintdata.Add(data)
                         End If
                     Next

@@ -230,18 +230,18 @@ Public Class Cpt_A4_laser_785
                     For Each tmptbrw As DataRow In tmpdata.Tables(0).Rows
                         ' A missing column in the XML throws here. The Catch below then ends the
                         ' load with only the rows read so far.
-                        If BlankCheckValue(tmptbrw.Item("prtno"), TypeS.vs_string).ToString = syubetsu Then
+                        If BlankCheckValue(tmptbrw.Item("prtno"), TypeS.Str).ToString = syubetsu Then
                             Dim tmpstr(9) As String
-                            tmpstr(0) = BlankCheckValue(tmptbrw.Item("prtno"), TypeS.vs_string).ToString
-                            tmpstr(1) = BlankCheckValue(tmptbrw.Item("x"), TypeS.vs_string).ToString
-                            tmpstr(2) = BlankCheckValue(tmptbrw.Item("y"), TypeS.vs_string).ToString
-                            tmpstr(3) = BlankCheckValue(tmptbrw.Item("x1"), TypeS.vs_string).ToString
-                            tmpstr(4) = BlankCheckValue(tmptbrw.Item("y1"), TypeS.vs_string).ToString
-                            tmpstr(5) = BlankCheckValue(tmptbrw.Item("wid"), TypeS.vs_string).ToString
-                            tmpstr(6) = BlankCheckValue(tmptbrw.Item("heig"), TypeS.vs_string).ToString
-                            tmpstr(7) = BlankCheckValue(tmptbrw.Item("syurui"), TypeS.vs_string).ToString
-                            tmpstr(8) = BlankCheckValue(tmptbrw.Item("moji"), TypeS.vs_string).ToString
-                            tmpstr(9) = BlankCheckValue(tmptbrw.Item("mojisize"), TypeS.vs_string).ToString
+                            tmpstr(0) = BlankCheckValue(tmptbrw.Item("prtno"), TypeS.Str).ToString
+                            tmpstr(1) = BlankCheckValue(tmptbrw.Item("x"), TypeS.Str).ToString
+                            tmpstr(2) = BlankCheckValue(tmptbrw.Item("y"), TypeS.Str).ToString
+                            tmpstr(3) = BlankCheckValue(tmptbrw.Item("x1"), TypeS.Str).ToString
+                            tmpstr(4) = BlankCheckValue(tmptbrw.Item("y1"), TypeS.Str).ToString
+                            tmpstr(5) = BlankCheckValue(tmptbrw.Item("wid"), TypeS.Str).ToString
+                            tmpstr(6) = BlankCheckValue(tmptbrw.Item("heig"), TypeS.Str).ToString
+                            tmpstr(7) = BlankCheckValue(tmptbrw.Item("syurui"), TypeS.Str).ToString
+                            tmpstr(8) = BlankCheckValue(tmptbrw.Item("moji"), TypeS.Str).ToString
+                            tmpstr(9) = BlankCheckValue(tmptbrw.Item("mojisize"), TypeS.Str).ToString
                             fixprintdata.Add(tmpstr)
                         End If
 
@@ -349,7 +349,7 @@ Public Class Cpt_A4_laser_785
 
                 End Try
 
-                Dim checktext As String = BlankCheckValue(dr.Item("toiawase"), TypeS.vs_string).ToString
+                Dim checktext As String = BlankCheckValue(dr.Item("toiawase"), TypeS.Str).ToString
                 Dim paddingval As Decimal = -10
 
                 If checktext <> "" Then
@@ -368,24 +368,24 @@ Public Class Cpt_A4_laser_785
 
                 soukei = ""
                 ' Zip 1234567 prints as 123-4567. An empty zip prints just "-".
-                soukei = Mid(CStr(BlankCheckValue(dr.Item("todoke_zip"), TypeS.vs_string)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr.Item("todoke_zip"), TypeS.vs_string)), 4)
+                soukei = Mid(CStr(BlankCheckValue(dr.Item("todoke_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr.Item("todoke_zip"), TypeS.Str)), 4)
                 MyCls.stringLT(soukei, mm20 + 11.5, margintate + 2.8, 8, 2.5, 0.3)
                 MyCls.stringLT(soukei, mm20 + 11.5 + paddingval, margintate + 2.8, 8, 2.5, 0.3)
 
-                MyCls.stringLT("TEL：" & BlankCheckValue(dr.Item("todoke_tel"), TypeS.vs_string).ToString, mm20 + 12.9, margintate + 2.8, 8, 3, 0.3)
-                MyCls.stringLT("TEL：" & BlankCheckValue(dr.Item("todoke_tel"), TypeS.vs_string).ToString, mm20 + 12.9 + paddingval, margintate + 2.8, 8, 3, 0.3)
+                MyCls.stringLT("TEL：" & BlankCheckValue(dr.Item("todoke_tel"), TypeS.Str).ToString, mm20 + 12.9, margintate + 2.8, 8, 3, 0.3)
+                MyCls.stringLT("TEL：" & BlankCheckValue(dr.Item("todoke_tel"), TypeS.Str).ToString, mm20 + 12.9 + paddingval, margintate + 2.8, 8, 3, 0.3)
 
                 '送り先 住所１ 住所2の表示
                 soukei = ""
-                soukei = BlankCheckValue(dr.Item("todoke_add1"), TypeS.vs_string) + vbCrLf + BlankCheckValue(dr.Item("todoke_add2"), TypeS.vs_string) + vbCrLf + BlankCheckValue(dr.Item("todoke_name2"), TypeS.vs_string)
+                soukei = BlankCheckValue(dr.Item("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr.Item("todoke_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr.Item("todoke_name2"), TypeS.Str)
                 MyCls.stringLT(soukei, mm20 + 11.5, margintate + 3.1, 11, 6.5, 1.5)
                 MyCls.stringLT(soukei, mm20 + 11.5 + paddingval, margintate + 3.1, 11, 6.5, 1.5)
 
                 soukei = ""
-                soukei = BlankCheckValue(dr.Item("todoke_name"), TypeS.vs_string) + " "
+                soukei = BlankCheckValue(dr.Item("todoke_name"), TypeS.Str) + " "
                 ' 001 gives 様, 002 gives 御中, 003 gives 先生. Any other code, empty included, also
                 ' gives 様.
-                Select Case BlankCheckValue(dr.Item("todoke_keisyo"), TypeS.vs_string)
+                Select Case BlankCheckValue(dr.Item("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         soukei = soukei & "様"
                     Case "002"
@@ -407,12 +407,12 @@ Public Class Cpt_A4_laser_785
                 If dr.Item("irai_id").ToString = dr.Item("todoke_id").ToString Then
                     Select Case dr.Item("irai_print_kbn").ToString
                         Case "1" '送り主
-                            soukei = Mid(CStr(BlankCheckValue(dr.Item("irai_zip"), TypeS.vs_string)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr.Item("irai_zip"), TypeS.vs_string)), 4)
+                            soukei = Mid(CStr(BlankCheckValue(dr.Item("irai_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr.Item("irai_zip"), TypeS.Str)), 4)
                         Case "2" '引受店
-                            soukei = Mid(CStr(BlankCheckValue(dr.Item("company_zip"), TypeS.vs_string)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr.Item("company_zip"), TypeS.vs_string)), 4)
+                            soukei = Mid(CStr(BlankCheckValue(dr.Item("company_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr.Item("company_zip"), TypeS.Str)), 4)
                     End Select
                 Else
-                    soukei = Mid(CStr(BlankCheckValue(dr.Item("irai_zip"), TypeS.vs_string)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr.Item("irai_zip"), TypeS.vs_string)), 4)
+                    soukei = Mid(CStr(BlankCheckValue(dr.Item("irai_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr.Item("irai_zip"), TypeS.Str)), 4)
                 End If
                 MyCls.stringLT(soukei, mm20 + 11.5, margintate + 5.3, 8, 2.5, 0.3)
                 MyCls.stringLT(soukei, mm20 + 11.5 + paddingval, margintate + 5.3, 8, 2.5, 0.3)
@@ -424,14 +424,14 @@ Public Class Cpt_A4_laser_785
                 If dr.Item("irai_id").ToString = dr.Item("todoke_id").ToString Then
                     Select Case dr.Item("irai_print_kbn").ToString
                         Case "1" '送り主
-                            MyCls.stringLT("TEL：" & BlankCheckValue(dr.Item("irai_tel"), TypeS.vs_string).ToString, mm20 + 12.9, margintate + 5.3, 8, 3, 0.3)
-                            MyCls.stringLT("TEL：" & BlankCheckValue(dr.Item("irai_tel"), TypeS.vs_string).ToString, mm20 + 12.9 + paddingval, margintate + 5.3, 8, 3, 0.3)
-                            soukei = BlankCheckValue(dr.Item("irai_add1"), TypeS.vs_string).ToString & vbCrLf & BlankCheckValue(dr.Item("irai_add2"), TypeS.vs_string).ToString & vbCrLf & BlankCheckValue(dr.Item("irai_name2"), TypeS.vs_string).ToString
+                            MyCls.stringLT("TEL：" & BlankCheckValue(dr.Item("irai_tel"), TypeS.Str).ToString, mm20 + 12.9, margintate + 5.3, 8, 3, 0.3)
+                            MyCls.stringLT("TEL：" & BlankCheckValue(dr.Item("irai_tel"), TypeS.Str).ToString, mm20 + 12.9 + paddingval, margintate + 5.3, 8, 3, 0.3)
+                            soukei = BlankCheckValue(dr.Item("irai_add1"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr.Item("irai_add2"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr.Item("irai_name2"), TypeS.Str).ToString
                             MyCls.stringLT(soukei, mm20 + 11.5, margintate + 5.6, 11, 8.5, 0.8)
                             MyCls.stringLT(soukei, mm20 + 11.5 + paddingval, margintate + 5.6, 11, 8.5, 0.8)
                             soukei = ""
-                            soukei = BlankCheckValue(dr.Item("irai_name"), TypeS.vs_string).ToString
-                            Select Case BlankCheckValue(dr.Item("irai_keisyo"), TypeS.vs_string).ToString
+                            soukei = BlankCheckValue(dr.Item("irai_name"), TypeS.Str).ToString
+                            Select Case BlankCheckValue(dr.Item("irai_keisyo"), TypeS.Str).ToString
                                 Case "001"
                                     soukei = soukei & "様"
                                 Case "002"
@@ -445,26 +445,26 @@ Public Class Cpt_A4_laser_785
                             MyCls.stringLT(soukei, mm20 + 11.5 + paddingval, margintate + 6.4, 12, 8.5, 0.4)
                         Case "2" '引受店
                             '会社電話入れる
-                            MyCls.stringLT("TEL：" & BlankCheckValue(dr.Item("company_tel"), TypeS.vs_string).ToString, mm20 + 12.9, margintate + 5.3, 8, 3, 0.3)
-                            MyCls.stringLT("TEL：" & BlankCheckValue(dr.Item("company_tel"), TypeS.vs_string).ToString, mm20 + 12.9 + paddingval, margintate + 5.3, 8, 3, 0.3)
+                            MyCls.stringLT("TEL：" & BlankCheckValue(dr.Item("company_tel"), TypeS.Str).ToString, mm20 + 12.9, margintate + 5.3, 8, 3, 0.3)
+                            MyCls.stringLT("TEL：" & BlankCheckValue(dr.Item("company_tel"), TypeS.Str).ToString, mm20 + 12.9 + paddingval, margintate + 5.3, 8, 3, 0.3)
 
-                            soukei = BlankCheckValue(dr.Item("company_add1"), TypeS.vs_string) + vbCrLf + BlankCheckValue(dr.Item("company_add2"), TypeS.vs_string) + vbCrLf + BlankCheckValue(dr.Item("company_name"), TypeS.vs_string)
+                            soukei = BlankCheckValue(dr.Item("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr.Item("company_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr.Item("company_name"), TypeS.Str)
                             MyCls.stringLT(soukei, mm20 + 11.5, margintate + 5.6, 11, 8.5, 0.8)
                             MyCls.stringLT(soukei, mm20 + 11.5 + paddingval, margintate + 5.6, 11, 8.5, 0.8)
-                            soukei = BlankCheckValue(dr.Item("daihyo_name"), TypeS.vs_string) + " "
+                            soukei = BlankCheckValue(dr.Item("daihyo_name"), TypeS.Str) + " "
                             MyCls.stringLT(soukei, mm20 + 11.5, margintate + 6.4, 12, 8.5, 0.4)
                             MyCls.stringLT(soukei, mm20 + 11.5 + paddingval, margintate + 6.4, 12, 4.5, 0.4)
                     End Select
 
                 Else
-                    MyCls.stringLT("TEL：" & BlankCheckValue(dr.Item("irai_tel"), TypeS.vs_string).ToString, mm20 + 12.9, margintate + 5.3, 8, 3, 0.3)
-                    MyCls.stringLT("TEL：" & BlankCheckValue(dr.Item("irai_tel"), TypeS.vs_string).ToString, mm20 + 12.9 + paddingval, margintate + 5.3, 8, 3, 0.3)
-                    soukei = BlankCheckValue(dr.Item("irai_add1"), TypeS.vs_string) + vbCrLf + BlankCheckValue(dr.Item("irai_add2"), TypeS.vs_string) + vbCrLf + BlankCheckValue(dr.Item("irai_name2"), TypeS.vs_string)
+                    MyCls.stringLT("TEL：" & BlankCheckValue(dr.Item("irai_tel"), TypeS.Str).ToString, mm20 + 12.9, margintate + 5.3, 8, 3, 0.3)
+                    MyCls.stringLT("TEL：" & BlankCheckValue(dr.Item("irai_tel"), TypeS.Str).ToString, mm20 + 12.9 + paddingval, margintate + 5.3, 8, 3, 0.3)
+                    soukei = BlankCheckValue(dr.Item("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr.Item("irai_add2"), TypeS.Str) + vbCrLf + BlankCheckValue(dr.Item("irai_name2"), TypeS.Str)
                     MyCls.stringLT(soukei, mm20 + 11.5, margintate + 5.6, 11, 8.5, 0.8)
                     MyCls.stringLT(soukei, mm20 + 11.5 + paddingval, margintate + 5.6, 11, 8.5, 0.8)
                     soukei = ""
-                    soukei = BlankCheckValue(dr.Item("irai_name"), TypeS.vs_string) + " "
-                    Select Case BlankCheckValue(dr.Item("irai_keisyo"), TypeS.vs_string).ToString
+                    soukei = BlankCheckValue(dr.Item("irai_name"), TypeS.Str) + " "
+                    Select Case BlankCheckValue(dr.Item("irai_keisyo"), TypeS.Str).ToString
                         Case "001"
                             soukei = soukei & "様"
                         Case "002"
@@ -483,15 +483,15 @@ Public Class Cpt_A4_laser_785
                 soukei = ""
                 ' A zero quantity drops the " × n" part. Items 2 and 3 always start on a new line,
                 ' so each item keeps its own row even when an earlier one is switched off.
-                If dr.Item("print_flg1").ToString = "1" Then soukei = BlankCheckValue(BlankCheckValue(dr.Item("syohin_name1"), TypeS.vs_string) & IIf(BlankCheckValue(dr.Item("Syohin_su1"), TypeS.vs_decimal) = 0, "", " × " & BlankCheckValue(dr.Item("Syohin_su1"), TypeS.vs_decimal).ToString), TypeS.vs_string)
-                If dr.Item("print_flg2").ToString = "1" Then soukei = soukei + vbCrLf + BlankCheckValue(BlankCheckValue(dr.Item("syohin_name2"), TypeS.vs_string) & IIf(BlankCheckValue(dr.Item("Syohin_su2"), TypeS.vs_decimal) = 0, "", " × " & BlankCheckValue(dr.Item("Syohin_su2"), TypeS.vs_decimal).ToString), TypeS.vs_string)
-                If dr.Item("print_flg3").ToString = "1" Then soukei = soukei + vbCrLf + BlankCheckValue(BlankCheckValue(dr.Item("syohin_name3"), TypeS.vs_string) & IIf(BlankCheckValue(dr.Item("Syohin_su3"), TypeS.vs_decimal) = 0, "", " × " & BlankCheckValue(dr.Item("Syohin_su3"), TypeS.vs_decimal).ToString), TypeS.vs_string)
+                If dr.Item("print_flg1").ToString = "1" Then soukei = BlankCheckValue(BlankCheckValue(dr.Item("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dr.Item("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr.Item("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
+                If dr.Item("print_flg2").ToString = "1" Then soukei = soukei + vbCrLf + BlankCheckValue(BlankCheckValue(dr.Item("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dr.Item("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr.Item("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
+                If dr.Item("print_flg3").ToString = "1" Then soukei = soukei + vbCrLf + BlankCheckValue(BlankCheckValue(dr.Item("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dr.Item("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr.Item("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                 MyCls.stringLT(soukei, mm20 + 11.5, margintate + 8.0, 12, 6.5, 2.2)
                 MyCls.stringLT(soukei, mm20 + 11.5 + paddingval, margintate + 8.0, 12, 6.5, 2.2)
 
                 ' The parcel count shows only when it is above zero.
-                If BlankCheckValue(dr.Item("kogutisu"), TypeS.vs_long) > 0 Then
-                    soukei = BlankCheckValue(dr.Item("kogutisu"), TypeS.vs_long).ToString
+                If BlankCheckValue(dr.Item("kogutisu"), TypeS.Num) > 0 Then
+                    soukei = BlankCheckValue(dr.Item("kogutisu"), TypeS.Num).ToString
                 Else
                     soukei = ""
                 End If
@@ -576,29 +576,29 @@ Public Class Cpt_A4_laser_785
                     Case Else
                 End Select
                 soukei = ""
-                If dr.Item("tekiyo_print_kbn").ToString = "1" Then soukei = soukei + BlankCheckValue(dr.Item("tekiyo"), TypeS.vs_string)
+                If dr.Item("tekiyo_print_kbn").ToString = "1" Then soukei = soukei + BlankCheckValue(dr.Item("tekiyo"), TypeS.Str)
                 MyCls.stringLT(soukei, mm20 + 11.0, margintate + 13, 12, 2.5, 1.3)
                 MyCls.stringLT(soukei, mm20 + 11.0 + paddingval, margintate + 13, 12, 2.5, 1.3)
 
                 soukei = ""
-                If dr.Item("nosi_print_kbn").ToString = "1" Then soukei = soukei + BlankCheckValue(dr.Item("nosi"), TypeS.vs_string)
+                If dr.Item("nosi_print_kbn").ToString = "1" Then soukei = soukei + BlankCheckValue(dr.Item("nosi"), TypeS.Str)
                 MyCls.stringLT(soukei, mm20 + 11.5, margintate + 10.2, 10, 8, 0.5)
                 MyCls.stringLT(soukei, mm20 + 11.5 + paddingval, margintate + 10.2, 8, 8, 0.5)
 
                 'サイズ
-                MyCls.stringLT(BlankCheckValue(dr.Item("yprisize"), TypeS.vs_string).ToString, mm20 + 15.5, margintate + 12.4, 12, 0.8, 0.4)
-                MyCls.stringLT(BlankCheckValue(dr.Item("yprisize"), TypeS.vs_string).ToString, mm20 + 15.5 + paddingval, margintate + 12.4, 12, 0.8, 0.4)
+                MyCls.stringLT(BlankCheckValue(dr.Item("yprisize"), TypeS.Str).ToString, mm20 + 15.5, margintate + 12.4, 12, 0.8, 0.4)
+                MyCls.stringLT(BlankCheckValue(dr.Item("yprisize"), TypeS.Str).ToString, mm20 + 15.5 + paddingval, margintate + 12.4, 12, 0.8, 0.4)
                 ' With haso_print_kbn "1" the 取扱 block shows ypri_tori1 to ypri_tori3. When all
                 ' three are blank it shows the company name, address and phone instead.
-                If BlankCheckValue(dr.Item("haso_print_kbn"), TypeS.vs_string).ToString = "1" Then
+                If BlankCheckValue(dr.Item("haso_print_kbn"), TypeS.Str).ToString = "1" Then
                     MyCls.FillRoundedRectangle("取扱", Brushes.Black, 7, mm20 + 11.5, margintate + 10.7, 0.3, 0.7, Brushes.Black, Brushes.White, 0.1, 1)
                     MyCls.FillRoundedRectangle("取扱", Brushes.Black, 7, mm20 + 11.5 + paddingval, margintate + 10.7, 0.3, 0.7, Brushes.Black, Brushes.White, 0.1, 1)
-                    If BlankCheckValue(dr.Item("ypri_tori1"), TypeS.vs_string).ToString = "" And BlankCheckValue(dr.Item("ypri_tori2"), TypeS.vs_string).ToString = "" And BlankCheckValue(dr.Item("ypri_tori3"), TypeS.vs_string).ToString() = "" Then
-                        MyCls.stringLT(BlankCheckValue(dr.Item("company_name"), TypeS.vs_string).ToString & " " & BlankCheckValue(dr.Item("daihyo_name"), TypeS.vs_string).ToString & vbCrLf & BlankCheckValue(dr.Item("company_add1"), TypeS.vs_string).ToString & BlankCheckValue(dr.Item("company_add2"), TypeS.vs_string).ToString & vbCrLf & "Tel " & BlankCheckValue(dr.Item("company_tel"), TypeS.vs_string).ToString, mm20 + 11.9, margintate + 10.7, 7, 4.3, 0.7)
-                        MyCls.stringLT(BlankCheckValue(dr.Item("company_name"), TypeS.vs_string).ToString & " " & BlankCheckValue(dr.Item("daihyo_name"), TypeS.vs_string).ToString & vbCrLf & BlankCheckValue(dr.Item("company_add1"), TypeS.vs_string).ToString & BlankCheckValue(dr.Item("company_add2"), TypeS.vs_string).ToString & vbCrLf & "Tel " & BlankCheckValue(dr.Item("company_tel"), TypeS.vs_string).ToString, mm20 + 11.9 + paddingval, margintate + 10.7, 7, 4.3, 0.7)
+                    If BlankCheckValue(dr.Item("ypri_tori1"), TypeS.Str).ToString = "" And BlankCheckValue(dr.Item("ypri_tori2"), TypeS.Str).ToString = "" And BlankCheckValue(dr.Item("ypri_tori3"), TypeS.Str).ToString() = "" Then
+                        MyCls.stringLT(BlankCheckValue(dr.Item("company_name"), TypeS.Str).ToString & " " & BlankCheckValue(dr.Item("daihyo_name"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr.Item("company_add1"), TypeS.Str).ToString & BlankCheckValue(dr.Item("company_add2"), TypeS.Str).ToString & vbCrLf & "Tel " & BlankCheckValue(dr.Item("company_tel"), TypeS.Str).ToString, mm20 + 11.9, margintate + 10.7, 7, 4.3, 0.7)
+                        MyCls.stringLT(BlankCheckValue(dr.Item("company_name"), TypeS.Str).ToString & " " & BlankCheckValue(dr.Item("daihyo_name"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr.Item("company_add1"), TypeS.Str).ToString & BlankCheckValue(dr.Item("company_add2"), TypeS.Str).ToString & vbCrLf & "Tel " & BlankCheckValue(dr.Item("company_tel"), TypeS.Str).ToString, mm20 + 11.9 + paddingval, margintate + 10.7, 7, 4.3, 0.7)
                     Else
-                        MyCls.stringLT(BlankCheckValue(dr.Item("ypri_tori1"), TypeS.vs_string).ToString & vbCrLf & BlankCheckValue(dr.Item("ypri_tori2"), TypeS.vs_string).ToString & vbCrLf & BlankCheckValue(dr.Item("ypri_tori3"), TypeS.vs_string).ToString, mm20 + 11.9, margintate + 10.7, 7, 4.3, 0.7)
-                        MyCls.stringLT(BlankCheckValue(dr.Item("ypri_tori1"), TypeS.vs_string).ToString & vbCrLf & BlankCheckValue(dr.Item("ypri_tori2"), TypeS.vs_string).ToString & vbCrLf & BlankCheckValue(dr.Item("ypri_tori3"), TypeS.vs_string).ToString, mm20 + 11.9 + paddingval, margintate + 10.7, 7, 4.3, 0.7)
+                        MyCls.stringLT(BlankCheckValue(dr.Item("ypri_tori1"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr.Item("ypri_tori2"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr.Item("ypri_tori3"), TypeS.Str).ToString, mm20 + 11.9, margintate + 10.7, 7, 4.3, 0.7)
+                        MyCls.stringLT(BlankCheckValue(dr.Item("ypri_tori1"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr.Item("ypri_tori2"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(dr.Item("ypri_tori3"), TypeS.Str).ToString, mm20 + 11.9 + paddingval, margintate + 10.7, 7, 4.3, 0.7)
                     End If
 
                 End If
@@ -606,11 +606,11 @@ Public Class Cpt_A4_laser_785
                 soukei = ""
                 ' Built as Denno-sort_no, but printed only when ukeno_print_kbn is "1".
                 soukei = soukei & "受付番号:" & dr.Item("Denno").ToString & "-" & dr.Item("sort_no").ToString
-                If BlankCheckValue(dr.Item("ukeno_print_kbn"), TypeS.vs_string).ToString = "1" Then
+                If BlankCheckValue(dr.Item("ukeno_print_kbn"), TypeS.Str).ToString = "1" Then
                     MyCls.stringLT(soukei, mm20 + 11.7, margintate + 7.35, 12, 4, 0.4)
                     MyCls.stringLT(soukei, mm20 + 11.7 + paddingval, margintate + 7.35, 12, 4, 0.4)
                 End If
-                If BlankCheckValue(dr.Item("siwake_cd").ToString, TypeS.vs_string) = "" Then
+                If BlankCheckValue(dr.Item("siwake_cd").ToString, TypeS.Str) = "" Then
                     Sofuzumi = ""
                 Else
                     Sofuzumi = dr.Item("siwake_cd").ToString
@@ -642,7 +642,7 @@ Public Class Cpt_A4_laser_785
                     e.Graphics.DrawImage(a_img, CSng((mm20 * 10) + leftmargin) + 111, CSng((margintate * 10) + topmargin) + 13, 40, 12.2F)
                 End If
 
-                If BlankCheckValue(dr.Item("siwake_cd").ToString, TypeS.vs_string) = "" Then
+                If BlankCheckValue(dr.Item("siwake_cd").ToString, TypeS.Str) = "" Then
                     Sofuzumi = ""
                 Else
                     Sofuzumi = dr.Item("siwake_cd").ToString
@@ -675,7 +675,7 @@ Public Class Cpt_A4_laser_785
                     e.Graphics.DrawImage(a_img, CSng(mm20 * 10) + 157 + CSng(leftmargin) + CSng(paddingval * 10), CSng(margintate * 10) + 13 + CSng(topmargin), 45, 12.2F)
                 End If
                 Dim bar_text As String = ""
-                If BlankCheckValue(dr.Item("kok1"), TypeS.vs_string).ToString <> "" And BlankCheckValue(dr.Item("kok2"), TypeS.vs_string).ToString <> "" And BlankCheckValue(dr.Item("kok3"), TypeS.vs_string).ToString <> "" And BlankCheckValue(dr.Item("kok4"), TypeS.vs_string).ToString <> "" Then bar_text = BlankCheckValue(dr.Item("kok1"), TypeS.vs_string).ToString & "-" & BlankCheckValue(dr.Item("kok2"), TypeS.vs_string).ToString & "-" & BlankCheckValue(dr.Item("kok3"), TypeS.vs_string).ToString & "-" & BlankCheckValue(dr.Item("kok4"), TypeS.vs_string).ToString
+                If BlankCheckValue(dr.Item("kok1"), TypeS.Str).ToString <> "" And BlankCheckValue(dr.Item("kok2"), TypeS.Str).ToString <> "" And BlankCheckValue(dr.Item("kok3"), TypeS.Str).ToString <> "" And BlankCheckValue(dr.Item("kok4"), TypeS.Str).ToString <> "" Then bar_text = BlankCheckValue(dr.Item("kok1"), TypeS.Str).ToString & "-" & BlankCheckValue(dr.Item("kok2"), TypeS.Str).ToString & "-" & BlankCheckValue(dr.Item("kok3"), TypeS.Str).ToString & "-" & BlankCheckValue(dr.Item("kok4"), TypeS.Str).ToString
 
                 Dim kokQRstr As String = ""
                 Dim gc As New GrapeCity.Win.BarCode.GcBarCode()
@@ -688,7 +688,7 @@ Public Class Cpt_A4_laser_785
 
                 ' The customer QR is made only when kok1 to kok4 are all non-blank. Example: 12,
                 ' 34, 56 and 78 give CCH:01;CID:12345678;CPD::.
-                If BlankCheckValue(dr.Item("kok1"), TypeS.vs_string).ToString <> "" And BlankCheckValue(dr.Item("kok2"), TypeS.vs_string).ToString <> "" And BlankCheckValue(dr.Item("kok3"), TypeS.vs_string).ToString <> "" And BlankCheckValue(dr.Item("kok4"), TypeS.vs_string).ToString <> "" Then kokQRstr = "CCH:01;CID:" & BlankCheckValue(dr.Item("kok1"), TypeS.vs_string).ToString & BlankCheckValue(dr.Item("kok2"), TypeS.vs_string).ToString & BlankCheckValue(dr.Item("kok3"), TypeS.vs_string).ToString & BlankCheckValue(dr.Item("kok4"), TypeS.vs_string).ToString & ";CPD::"
+                If BlankCheckValue(dr.Item("kok1"), TypeS.Str).ToString <> "" And BlankCheckValue(dr.Item("kok2"), TypeS.Str).ToString <> "" And BlankCheckValue(dr.Item("kok3"), TypeS.Str).ToString <> "" And BlankCheckValue(dr.Item("kok4"), TypeS.Str).ToString <> "" Then kokQRstr = "CCH:01;CID:" & BlankCheckValue(dr.Item("kok1"), TypeS.Str).ToString & BlankCheckValue(dr.Item("kok2"), TypeS.Str).ToString & BlankCheckValue(dr.Item("kok3"), TypeS.Str).ToString & BlankCheckValue(dr.Item("kok4"), TypeS.Str).ToString & ";CPD::"
 
 
                 If kokQRstr <> "" Then
@@ -744,11 +744,11 @@ Public Class Cpt_A4_laser_785
                     Case "1"
                         ' toiawase goes in unformatted, and this QR is drawn even when it is
                         ' empty.
-                        gc1.Value = cls_ypri.CreateQrString(dr.Item("toiawase").ToString, CStr(BlankCheckValue(dr.Item("todoke_zip"), TypeS.vs_string)), hiduke, Zikan, False, True, False, "", "")
+                        gc1.Value = cls_ypri.CreateQrString(dr.Item("toiawase").ToString, CStr(BlankCheckValue(dr.Item("todoke_zip"), TypeS.Str)), hiduke, Zikan, False, True, False, "", "")
                     Case "2"
-                        gc1.Value = cls_ypri.CreateQrString(dr.Item("toiawase").ToString, CStr(BlankCheckValue(dr.Item("todoke_zip"), TypeS.vs_string)), hiduke, Zikan, True, False, False, "", "")
+                        gc1.Value = cls_ypri.CreateQrString(dr.Item("toiawase").ToString, CStr(BlankCheckValue(dr.Item("todoke_zip"), TypeS.Str)), hiduke, Zikan, True, False, False, "", "")
                     Case Else
-                        gc1.Value = cls_ypri.CreateQrString(dr.Item("toiawase").ToString, CStr(BlankCheckValue(dr.Item("todoke_zip"), TypeS.vs_string)), hiduke, Zikan, False, False, False, "", "")
+                        gc1.Value = cls_ypri.CreateQrString(dr.Item("toiawase").ToString, CStr(BlankCheckValue(dr.Item("todoke_zip"), TypeS.Str)), hiduke, Zikan, False, False, False, "", "")
                 End Select
 
                 Dim a_img_qr1 As Image = gc1.CreateMetafile()

@@ -302,7 +302,7 @@ Public Class Cpt_A4_laser_hikae
             Dim ls_siwake_cd As String
             ' A non-blank siwake_cd must be at least 7 characters long. Substring(1, 6) drops the
             ' first character and throws on shorter text; "1234567" gives "234567".
-            If BlankCheckValue(drow.Item("siwake_cd").ToString, TypeS.TypeS) = "" Then
+            If BlankCheckValue(drow.Item("siwake_cd").ToString, TypeS.Str) = "" Then
                 ls_siwake_cd = ""
             Else
                 ls_siwake_cd = (drow.Item("siwake_cd").ToString).Substring(1, 6)
@@ -360,33 +360,33 @@ Public Class Cpt_A4_laser_hikae
             '
             str = ""
             '電話番号表示
-            ls.stringLC("TEL." + BlankCheckValue(drow.Item("todoke_tel"), TypeS.TypeS), w + 0.3, l + 1.2, 11, 3.5, 0.5)
-            ls.stringLC("TEL." + BlankCheckValue(drow.Item("todoke_tel"), TypeS.TypeS), w + wmargin + 0.3, l + 1.2, 11, 3.5, 0.5)
-            ls.stringLC("TEL." + BlankCheckValue(drow.Item("todoke_tel"), TypeS.TypeS), w + wmargin * 2 + 0.3, l + 1.2, 11, 3.5, 0.5)
+            ls.stringLC("TEL." + BlankCheckValue(drow.Item("todoke_tel"), TypeS.Str), w + 0.3, l + 1.2, 11, 3.5, 0.5)
+            ls.stringLC("TEL." + BlankCheckValue(drow.Item("todoke_tel"), TypeS.Str), w + wmargin + 0.3, l + 1.2, 11, 3.5, 0.5)
+            ls.stringLC("TEL." + BlankCheckValue(drow.Item("todoke_tel"), TypeS.Str), w + wmargin * 2 + 0.3, l + 1.2, 11, 3.5, 0.5)
             '郵便番号表示
-            If BlankCheckValue(drow.Item("todoke_zip"), TypeS.TypeS) = "" Then
+            If BlankCheckValue(drow.Item("todoke_zip"), TypeS.Str) = "" Then
                 str = ""
             Else
                 ' The zip is split after three characters, so "1234567" prints as "〒123-4567". An
                 ' empty zip prints nothing.
-                str = "〒" & Mid(BlankCheckValue(drow.Item("todoke_zip"), TypeS.TypeS), 1, 3) & "-" & Mid(BlankCheckValue(drow.Item("todoke_zip"), TypeS.TypeS), 4)
+                str = "〒" & Mid(BlankCheckValue(drow.Item("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(drow.Item("todoke_zip"), TypeS.Str), 4)
             End If
             ls.stringLC(str, w + 0.3 + 3.5, l + 1.2, 9, 1.5, 0.5)
             ls.stringLC(str, w + wmargin + 0.3 + 3.5, l + 1.2, 9, 1.5, 0.5)
             ls.stringLC(str, w + wmargin * 2 + 0.3 + 3.5, l + 1.2, 9, 1.5, 0.5)
             '住所表示
-            str = BlankCheckValue(drow.Item("todoke_add1"), TypeS.TypeS) + vbCrLf + BlankCheckValue(drow.Item("todoke_add2"), TypeS.TypeS)
+            str = BlankCheckValue(drow.Item("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(drow.Item("todoke_add2"), TypeS.Str)
             ls.stringLT(str, w + 0.3, l + 1.6, 10, 5, 1.1)
             ls.stringLT(str, w + wmargin + 0.3, l + 1.6, 10, 5, 1.1)
             ls.stringLT(str, w + wmargin * 2 + 0.3, l + 1.6, 10, 5, 1.1)
-            str = BlankCheckValue(drow.Item("todoke_name2"), TypeS.TypeS)
+            str = BlankCheckValue(drow.Item("todoke_name2"), TypeS.Str)
             ls.stringLT(str, w + 0.3, l + 2.8, 10, 5, 0.4)
             ls.stringLT(str, w + wmargin + 0.3, l + 2.8, 10, 5, 0.4)
             ls.stringLT(str, w + wmargin * 2 + 0.3, l + 2.8, 10, 5, 0.4)
-            str = BlankCheckValue(drow.Item("todoke_name"), TypeS.TypeS) + " "
+            str = BlankCheckValue(drow.Item("todoke_name"), TypeS.Str) + " "
             ' Honorific codes map as follows: "002" gives 御中, "003" gives 先生, and "001" or any
             ' unknown code gives 様. The same mapping repeats for every name below.
-            Select Case BlankCheckValue(drow.Item("todoke_keisyo"), TypeS.TypeS)
+            Select Case BlankCheckValue(drow.Item("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     str = str & "様"
                 Case "002"
@@ -408,30 +408,30 @@ Public Class Cpt_A4_laser_hikae
             If drow.Item("irai_id").ToString = drow.Item("todoke_id").ToString Then
                 Select Case drow.Item("irai_print_kbn").ToString
                     Case "1"
-                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.TypeS), w + 0.3, l + 3.7, 8, 2.2, 0.3)
-                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.TypeS), w + wmargin + 0.3, l + 3.7, 8, 2.2, 0.3)
-                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.TypeS), w + wmargin * 2 + 0.3, l + 3.7, 8, 2.2, 0.3)
+                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.Str), w + 0.3, l + 3.7, 8, 2.2, 0.3)
+                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.Str), w + wmargin + 0.3, l + 3.7, 8, 2.2, 0.3)
+                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.Str), w + wmargin * 2 + 0.3, l + 3.7, 8, 2.2, 0.3)
                         '郵便番号表示
-                        If BlankCheckValue(drow.Item("irai_zip"), TypeS.TypeS) = "" Then
+                        If BlankCheckValue(drow.Item("irai_zip"), TypeS.Str) = "" Then
                             str = ""
                         Else
-                            str = "〒" & Mid(BlankCheckValue(drow.Item("irai_zip"), TypeS.TypeS), 1, 3) & "-" & Mid(BlankCheckValue(drow.Item("irai_zip"), TypeS.TypeS), 4)
+                            str = "〒" & Mid(BlankCheckValue(drow.Item("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(drow.Item("irai_zip"), TypeS.Str), 4)
                         End If
                         ls.stringLC(str, w + 0.3 + 3.4, l + 3.7, 8, 1.2, 0.3)
                         ls.stringLC(str, w + wmargin + 0.3 + 3.4, l + 3.7, 8, 1.2, 0.3)
                         ls.stringLC(str, w + wmargin * 2 + 0.3 + 3.4, l + 3.7, 8, 1.2, 0.3)
                         '
-                        str = BlankCheckValue(drow.Item("irai_add1"), TypeS.TypeS) + vbCrLf + BlankCheckValue(drow.Item("irai_add2"), TypeS.TypeS)
+                        str = BlankCheckValue(drow.Item("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(drow.Item("irai_add2"), TypeS.Str)
                         ls.stringLT(str, w + 0.3, l + 3.9, 9, 5, 0.6)
                         ls.stringLT(str, w + wmargin + 0.3, l + 3.9, 9, 5, 0.6)
                         ls.stringLT(str, w + wmargin * 2 + 0.3, l + 3.9, 9, 5, 0.6)
 
-                        str = BlankCheckValue(drow.Item("irai_name2"), TypeS.TypeS)
+                        str = BlankCheckValue(drow.Item("irai_name2"), TypeS.Str)
                         ls.stringLT(str, w + 0.3, l + 4.5, 9, 5, 0.3)
                         ls.stringLT(str, w + wmargin + 0.3, l + 4.5, 9, 5, 0.3)
                         ls.stringLT(str, w + wmargin * 2 + 0.3, l + 4.5, 9, 5, 0.3)
-                        str = BlankCheckValue(drow.Item("irai_name"), TypeS.TypeS) + " "
-                        Select Case BlankCheckValue(drow.Item("irai_keisyo"), TypeS.TypeS)
+                        str = BlankCheckValue(drow.Item("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(drow.Item("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 str = str & "様"
                             Case "002"
@@ -447,34 +447,34 @@ Public Class Cpt_A4_laser_hikae
                     ' company_* and daihyo_name exist only in the registered-order query.
                     Case "2"
                         '会社電話番号
-                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("company_tel"), TypeS.TypeS), w + 0.3, l + 3.7, 8, 2.2, 0.3)
-                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("company_tel"), TypeS.TypeS), w + wmargin + 0.3, l + 3.7, 8, 2.2, 0.3)
-                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("company_tel"), TypeS.TypeS), w + wmargin * 2 + 0.3, l + 3.7, 8, 2.2, 0.3)
+                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("company_tel"), TypeS.Str), w + 0.3, l + 3.7, 8, 2.2, 0.3)
+                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("company_tel"), TypeS.Str), w + wmargin + 0.3, l + 3.7, 8, 2.2, 0.3)
+                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("company_tel"), TypeS.Str), w + wmargin * 2 + 0.3, l + 3.7, 8, 2.2, 0.3)
 
                         '会社郵便番号
-                        If BlankCheckValue(drow.Item("company_zip"), TypeS.TypeS) = "" Then
+                        If BlankCheckValue(drow.Item("company_zip"), TypeS.Str) = "" Then
                             str = ""
                         Else
-                            str = "〒" & Mid(BlankCheckValue(drow.Item("company_zip"), TypeS.TypeS), 1, 3) & "-" & Mid(BlankCheckValue(drow.Item("company_zip"), TypeS.TypeS), 4)
+                            str = "〒" & Mid(BlankCheckValue(drow.Item("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(drow.Item("company_zip"), TypeS.Str), 4)
                         End If
                         ls.stringLC(str, w + 0.3 + 3.4, l + 3.7, 8, 1.2, 0.3)
                         ls.stringLC(str, w + wmargin + 0.3 + 3.4, l + 3.7, 8, 1.2, 0.3)
                         ls.stringLC(str, w + wmargin * 2 + 0.3 + 3.4, l + 3.7, 8, 1.2, 0.3)
                         '会社住所
-                        str = BlankCheckValue(drow.Item("company_add1"), TypeS.TypeS) + vbCrLf + BlankCheckValue(drow.Item("company_add2"), TypeS.TypeS)
+                        str = BlankCheckValue(drow.Item("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(drow.Item("company_add2"), TypeS.Str)
 
                         ls.stringLT(str, w + 0.3, l + 3.9, 9, 5, 0.6)
                         ls.stringLT(str, w + wmargin + 0.3, l + 3.9, 9, 5, 0.6)
                         ls.stringLT(str, w + wmargin * 2 + 0.3, l + 3.9, 9, 5, 0.6)
 
                         '会社名称
-                        str = BlankCheckValue(drow.Item("company_name"), TypeS.TypeS)
+                        str = BlankCheckValue(drow.Item("company_name"), TypeS.Str)
                         ls.stringLT(str, w + 0.3, l + 4.5, 9, 5, 0.3)
                         ls.stringLT(str, w + wmargin + 0.3, l + 4.5, 9, 5, 0.3)
                         ls.stringLT(str, w + wmargin * 2 + 0.3, l + 4.5, 9, 5, 0.3)
 
                         '代表者名称
-                        str = BlankCheckValue(drow.Item("daihyo_name"), TypeS.TypeS) + " "
+                        str = BlankCheckValue(drow.Item("daihyo_name"), TypeS.Str) + " "
                         ls.stringLT(str, w + 0.3, l + 4.8, 10, 5, 0.3)
                         ls.stringLT(str, w + wmargin + 0.3, l + 4.8, 10, 5, 0.3)
                         ls.stringLT(str, w + wmargin * 2 + 0.3, l + 4.8, 10, 5, 0.3)
@@ -482,31 +482,31 @@ Public Class Cpt_A4_laser_hikae
                 End Select
             Else
                 '依頼者電話番号
-                ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.TypeS), w + 0.3, l + 3.7, 8, 2.2, 0.3)
-                ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.TypeS), w + wmargin + 0.3, l + 3.7, 8, 2.2, 0.3)
-                ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.TypeS), w + wmargin * 2 + 0.3, l + 3.7, 8, 2.2, 0.3)
+                ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.Str), w + 0.3, l + 3.7, 8, 2.2, 0.3)
+                ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.Str), w + wmargin + 0.3, l + 3.7, 8, 2.2, 0.3)
+                ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.Str), w + wmargin * 2 + 0.3, l + 3.7, 8, 2.2, 0.3)
                 '郵便番号表示
-                If BlankCheckValue(drow.Item("irai_zip"), TypeS.TypeS) = "" Then
+                If BlankCheckValue(drow.Item("irai_zip"), TypeS.Str) = "" Then
                     str = ""
                 Else
-                    str = "〒" & Mid(BlankCheckValue(drow.Item("irai_zip"), TypeS.TypeS), 1, 3) & "-" & Mid(BlankCheckValue(drow.Item("irai_zip"), TypeS.TypeS), 4)
+                    str = "〒" & Mid(BlankCheckValue(drow.Item("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(drow.Item("irai_zip"), TypeS.Str), 4)
                 End If
                 ls.stringLC(str, w + 0.3 + 3.4, l + 3.7, 8, 1.2, 0.3)
                 ls.stringLC(str, w + wmargin + 0.3 + 3.4, l + 3.7, 8, 1.2, 0.3)
                 ls.stringLC(str, w + wmargin * 2 + 0.3 + 3.4, l + 3.7, 8, 1.2, 0.3)
                 '
-                str = BlankCheckValue(drow.Item("irai_add1"), TypeS.TypeS) + vbCrLf + BlankCheckValue(drow.Item("irai_add2"), TypeS.TypeS)
+                str = BlankCheckValue(drow.Item("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(drow.Item("irai_add2"), TypeS.Str)
                 '
                 ls.stringLT(str, w + 0.3, l + 3.9, 9, 5, 0.6)
                 ls.stringLT(str, w + wmargin + 0.3, l + 3.9, 9, 5, 0.6)
                 ls.stringLT(str, w + wmargin * 2 + 0.3, l + 3.9, 9, 5, 0.6)
 
-                str = BlankCheckValue(drow.Item("irai_name2"), TypeS.TypeS)
+                str = BlankCheckValue(drow.Item("irai_name2"), TypeS.Str)
                 ls.stringLT(str, w + 0.3, l + 4.5, 9, 5, 0.3)
                 ls.stringLT(str, w + wmargin + 0.3, l + 4.5, 9, 5, 0.3)
                 ls.stringLT(str, w + wmargin * 2 + 0.3, l + 4.5, 9, 5, 0.3)
-                str = BlankCheckValue(drow.Item("irai_name"), TypeS.TypeS) + " "
-                Select Case BlankCheckValue(drow.Item("irai_keisyo"), TypeS.TypeS)
+                str = BlankCheckValue(drow.Item("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(drow.Item("irai_keisyo"), TypeS.Str)
                     Case "001"
                         str = str & "様"
                     Case "002"
@@ -525,7 +525,7 @@ Public Class Cpt_A4_laser_hikae
             ' A product line prints only when its flag is "1". A quantity of 0 omits the " × n"
             ' suffix; otherwise 3 items print as "name × 3".
             If drow.Item("print_flg1").ToString = "1" Then
-                str = BlankCheckValue(BlankCheckValue(drow.Item("syohin_name1"), TypeS.TypeS) & IIf(BlankCheckValue(drow.Item("Syohin_su1"), TypeS.TypeN) = 0, "", " × " & BlankCheckValue(drow.Item("Syohin_su1"), TypeS.TypeN).ToString), TypeS.TypeS)
+                str = BlankCheckValue(BlankCheckValue(drow.Item("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(drow.Item("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(drow.Item("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                 ls.stringLT(str, w + 0.3, l + 5.1, 8, 2.6, 0.45)
                 ls.stringLT(str, w + wmargin + 0.3, l + 5.1, 8, 2.6, 0.45)
                 ls.stringLT(str, w + wmargin * 2 + 0.3, l + 5.1, 8, 2.6, 0.45)
@@ -533,7 +533,7 @@ Public Class Cpt_A4_laser_hikae
 
             str = ""
             If drow.Item("print_flg2").ToString = "1" Then
-                str = BlankCheckValue(BlankCheckValue(drow.Item("syohin_name2"), TypeS.TypeS) & IIf(BlankCheckValue(drow.Item("Syohin_su2"), TypeS.TypeN) = 0, "", " × " & BlankCheckValue(drow.Item("Syohin_su2"), TypeS.TypeN).ToString), TypeS.TypeS)
+                str = BlankCheckValue(BlankCheckValue(drow.Item("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(drow.Item("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(drow.Item("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                 ls.stringLT(str, w + 0.3, l + 5.5, 8, 2.6, 0.45)
                 ls.stringLT(str, w + wmargin + 0.3, l + 5.5, 8, 2.6, 0.45)
                 ls.stringLT(str, w + wmargin * 2 + 0.3, l + 5.5, 8, 2.6, 0.45)
@@ -541,7 +541,7 @@ Public Class Cpt_A4_laser_hikae
 
             str = ""
             If drow.Item("print_flg3").ToString = "1" Then
-                str = BlankCheckValue(BlankCheckValue(drow.Item("syohin_name3"), TypeS.TypeS) & IIf(BlankCheckValue(drow.Item("Syohin_su3"), TypeS.TypeN) = 0, "", " × " & BlankCheckValue(drow.Item("Syohin_su3"), TypeS.TypeN).ToString), TypeS.TypeS)
+                str = BlankCheckValue(BlankCheckValue(drow.Item("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(drow.Item("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(drow.Item("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                 ls.stringLT(str, w + 0.3, l + 5.9, 8, 2.6, 0.45)
                 ls.stringLT(str, w + wmargin + 0.3, l + 5.9, 8, 2.6, 0.45)
                 ls.stringLT(str, w + wmargin * 2 + 0.3, l + 5.9, 8, 2.6, 0.45)
@@ -550,7 +550,7 @@ Public Class Cpt_A4_laser_hikae
             str = ""
             '
             If drow.Item("tekiyo_print_kbn").ToString = "1" Then
-                str = BlankCheckValue(drow.Item("tekiyo"), TypeS.TypeS)
+                str = BlankCheckValue(drow.Item("tekiyo"), TypeS.Str)
                 ls.stringLT(str, w + 0.3, l + 6.5, 8, 2.6, 0.6)
                 ls.stringLT(str, w + wmargin + 0.3, l + 6.5, 8, 2.6, 0.6)
                 ls.stringLT(str, w + wmargin * 2 + 0.3, l + 6.5, 8, 2.6, 0.6)
@@ -558,7 +558,7 @@ Public Class Cpt_A4_laser_hikae
 
             str = ""
             If drow.Item("nosi_print_kbn").ToString = "1" Then
-                str = BlankCheckValue(drow.Item("nosi"), TypeS.TypeS)
+                str = BlankCheckValue(drow.Item("nosi"), TypeS.Str)
                 ls.stringLT(str, w + 0.3, l + 7.1, 8, 2.6, 0.3)
                 ls.stringLT(str, w + wmargin + 0.3, l + 7.1, 8, 2.6, 0.3)
                 ls.stringLT(str, w + wmargin * 2 + 0.3, l + 7.1, 8, 2.6, 0.3)
@@ -566,7 +566,7 @@ Public Class Cpt_A4_laser_hikae
 
             '
             'お問い合わせ伝票番号
-            str3 = BlankCheckValue(drow.Item("toiawase"), TypeS.TypeS)
+            str3 = BlankCheckValue(drow.Item("toiawase"), TypeS.Str)
             ' A non-blank tracking number must be at least 12 characters long and is split 4-4-4,
             ' so "123456789012" prints as "1234-5678-9012". The NW7 barcode wraps the raw value in
             ' "a" start and stop characters and has no check digit.
@@ -605,16 +605,16 @@ Public Class Cpt_A4_laser_hikae
                 ' PadLeft(4) guarantees Substring(2, 2) has four characters to cut. A four-digit
                 ' year gives its last two digits, and a blank year becomes two spaces instead of
                 ' throwing.
-                ls.stringCC(BlankCheckValue(drow.Item("ukedt_yy"), TypeS.TypeS).ToString.PadLeft(4, " "c).Substring(2, 2), w + 7.0, l + 1.6, 0.4, 0.3, 6)
-                ls.stringCC(BlankCheckValue(drow.Item("ukedt_mm"), TypeS.TypeS).ToString.PadLeft(2, " "c), w + 7.6, l + 1.6, 0.4, 0.3, 6)
-                ls.stringCC(BlankCheckValue(drow.Item("ukedt_dd"), TypeS.TypeS).ToString.PadLeft(2, " "c), w + 8.2, l + 1.6, 0.4, 0.3, 6)
-                ls.stringCC(BlankCheckValue(drow.Item("ukedt_yy"), TypeS.TypeS).ToString.PadLeft(4, " "c).Substring(2, 2), w + wmargin + 7.0, l + 1.6, 0.4, 0.3, 6)
-                ls.stringCC(BlankCheckValue(drow.Item("ukedt_mm"), TypeS.TypeS).ToString.PadLeft(2, " "c), w + wmargin + 7.6, l + 1.6, 0.4, 0.3, 6)
-                ls.stringCC(BlankCheckValue(drow.Item("ukedt_dd"), TypeS.TypeS).ToString.PadLeft(2, " "c), w + wmargin + 8.2, l + 1.6, 0.4, 0.3, 6)
+                ls.stringCC(BlankCheckValue(drow.Item("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), w + 7.0, l + 1.6, 0.4, 0.3, 6)
+                ls.stringCC(BlankCheckValue(drow.Item("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), w + 7.6, l + 1.6, 0.4, 0.3, 6)
+                ls.stringCC(BlankCheckValue(drow.Item("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), w + 8.2, l + 1.6, 0.4, 0.3, 6)
+                ls.stringCC(BlankCheckValue(drow.Item("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), w + wmargin + 7.0, l + 1.6, 0.4, 0.3, 6)
+                ls.stringCC(BlankCheckValue(drow.Item("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), w + wmargin + 7.6, l + 1.6, 0.4, 0.3, 6)
+                ls.stringCC(BlankCheckValue(drow.Item("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), w + wmargin + 8.2, l + 1.6, 0.4, 0.3, 6)
 
-                ls.stringCC(BlankCheckValue(drow.Item("ukedt_yy"), TypeS.TypeS).ToString.PadLeft(4, " "c).Substring(2, 2), w + wmargin * 2 + 7.0, l + 1.6, 0.4, 0.3, 6)
-                ls.stringCC(BlankCheckValue(drow.Item("ukedt_mm"), TypeS.TypeS).ToString.PadLeft(2, " "c), w + wmargin * 2 + 7.6, l + 1.6, 0.4, 0.3, 6)
-                ls.stringCC(BlankCheckValue(drow.Item("ukedt_dd"), TypeS.TypeS).ToString.PadLeft(2, " "c), w + wmargin * 2 + 8.2, l + 1.6, 0.4, 0.3, 6)
+                ls.stringCC(BlankCheckValue(drow.Item("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), w + wmargin * 2 + 7.0, l + 1.6, 0.4, 0.3, 6)
+                ls.stringCC(BlankCheckValue(drow.Item("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), w + wmargin * 2 + 7.6, l + 1.6, 0.4, 0.3, 6)
+                ls.stringCC(BlankCheckValue(drow.Item("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), w + wmargin * 2 + 8.2, l + 1.6, 0.4, 0.3, 6)
             End If
 
             '配達希望日
@@ -755,7 +755,7 @@ Public Class Cpt_A4_laser_hikae
             '
             str = ""
             'ＬＣ
-            str = BlankCheckValue(drow.Item("lcd"), TypeS.TypeS)
+            str = BlankCheckValue(drow.Item("lcd"), TypeS.Str)
             ls.stringLT(str, w + 0.2, l + 8.4, 7, 1, 0.3)
             ls.stringLT(str, w + wmargin + 0.2, l + 8.4, 7, 1, 0.3)
             ls.stringLT(str, w + wmargin * 2 + 0.2, l + 8.4, 7, 1, 0.3)
@@ -768,9 +768,9 @@ Public Class Cpt_A4_laser_hikae
             ls.stringLT(dt.Year.ToString.Substring(2, 2) + "年" & dt.Month.ToString("00") & "月" & dt.Day.ToString("00") & "日迄", w + wmargin * 2 + 0.2, l + 8.7, 7, 2.2, 0.4)
 
             '箱サイズ
-            ls.stringLT(BlankCheckValue(drow.Item("hakosize"), TypeS.TypeS).ToString, w + 2.4, l + 8.5, 12, 1, 0.5)
-            ls.stringLT(BlankCheckValue(drow.Item("hakosize"), TypeS.TypeS).ToString, w + wmargin + 2.4, l + 8.5, 12, 1, 0.5)
-            ls.stringLT(BlankCheckValue(drow.Item("hakosize"), TypeS.TypeS).ToString, w + wmargin * 2 + 2.4, l + 8.5, 12, 1, 0.5)
+            ls.stringLT(BlankCheckValue(drow.Item("hakosize"), TypeS.Str).ToString, w + 2.4, l + 8.5, 12, 1, 0.5)
+            ls.stringLT(BlankCheckValue(drow.Item("hakosize"), TypeS.Str).ToString, w + wmargin + 2.4, l + 8.5, 12, 1, 0.5)
+            ls.stringLT(BlankCheckValue(drow.Item("hakosize"), TypeS.Str).ToString, w + wmargin * 2 + 2.4, l + 8.5, 12, 1, 0.5)
 
             ' The receipt-stamp box appears on the first copy only.
             ls.stringCC("受領印", w + 4.1, l + 6.3, 1, 0.3, 8)
@@ -784,16 +784,16 @@ Public Class Cpt_A4_laser_hikae
 
             ' The bottom section repeats the recipient, sender, goods, dates and marks of the top
             ' section, shifted down 8.4 cm (l + 1.2 becomes l + 9.6).
-            ls.stringLC("TEL." + BlankCheckValue(drow.Item("todoke_tel"), TypeS.TypeS), w + 0.3, l + 9.6, 11, 3.5, 0.5)
-            ls.stringLC("TEL." + BlankCheckValue(drow.Item("todoke_tel"), TypeS.TypeS), w + wmargin + 0.3, l + 9.6, 11, 3.5, 0.5)
-            ls.stringLC("TEL." + BlankCheckValue(drow.Item("todoke_tel"), TypeS.TypeS), w + wmargin * 2 + 0.3, l + 9.6, 11, 3.5, 0.5)
+            ls.stringLC("TEL." + BlankCheckValue(drow.Item("todoke_tel"), TypeS.Str), w + 0.3, l + 9.6, 11, 3.5, 0.5)
+            ls.stringLC("TEL." + BlankCheckValue(drow.Item("todoke_tel"), TypeS.Str), w + wmargin + 0.3, l + 9.6, 11, 3.5, 0.5)
+            ls.stringLC("TEL." + BlankCheckValue(drow.Item("todoke_tel"), TypeS.Str), w + wmargin * 2 + 0.3, l + 9.6, 11, 3.5, 0.5)
             '
             str = ""
             '郵便番号表示
-            If BlankCheckValue(drow.Item("todoke_zip"), TypeS.TypeS) = "" Then
+            If BlankCheckValue(drow.Item("todoke_zip"), TypeS.Str) = "" Then
                 str = ""
             Else
-                str = "〒" & Mid(BlankCheckValue(drow.Item("todoke_zip"), TypeS.TypeS), 1, 3) & "-" & Mid(BlankCheckValue(drow.Item("todoke_zip"), TypeS.TypeS), 4)
+                str = "〒" & Mid(BlankCheckValue(drow.Item("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(drow.Item("todoke_zip"), TypeS.Str), 4)
             End If
             '
             ls.stringLC(str, w + 0.3 + 3.4, l + 9.6, 9, 1.5, 0.5)
@@ -801,20 +801,20 @@ Public Class Cpt_A4_laser_hikae
             ls.stringLC(str, w + wmargin * 2 + 0.3 + 3.4, l + 9.6, 9, 1.5, 0.5)
 
             str = ""
-            str = BlankCheckValue(drow.Item("todoke_add1"), TypeS.TypeS) + vbCrLf + BlankCheckValue(drow.Item("todoke_add2"), TypeS.TypeS)
+            str = BlankCheckValue(drow.Item("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(drow.Item("todoke_add2"), TypeS.Str)
             ls.stringLT(str, w + 0.3, l + 10, 10, 5, 1.1)
             ls.stringLT(str, w + wmargin + 0.3, l + 10, 10, 5, 1.1)
             ls.stringLT(str, w + wmargin * 2 + 0.3, l + 10, 10, 5, 1.1)
 
             str = ""
-            str = BlankCheckValue(drow.Item("todoke_name2"), TypeS.TypeS)
+            str = BlankCheckValue(drow.Item("todoke_name2"), TypeS.Str)
             ls.stringLT(str, w + 0.3, l + 11.2, 10, 5, 0.4)
             ls.stringLT(str, w + wmargin + 0.3, l + 11.2, 10, 5, 0.4)
             ls.stringLT(str, w + wmargin * 2 + 0.3, l + 11.2, 10, 5, 0.4)
 
             str = ""
-            str = BlankCheckValue(drow.Item("todoke_name"), TypeS.TypeS) + " "
-            Select Case BlankCheckValue(drow.Item("todoke_keisyo"), TypeS.TypeS)
+            str = BlankCheckValue(drow.Item("todoke_name"), TypeS.Str) + " "
+            Select Case BlankCheckValue(drow.Item("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     str = str & "様"
                 Case "002"
@@ -834,28 +834,28 @@ Public Class Cpt_A4_laser_hikae
             If drow.Item("irai_id").ToString = drow.Item("todoke_id").ToString Then
                 Select Case drow.Item("irai_print_kbn").ToString
                     Case "1"
-                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.TypeS), w + 0.3, l + 12.1, 8, 2.2, 0.3)
-                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.TypeS), w + wmargin + 0.3, l + 12.1, 8, 2.2, 0.3)
-                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.TypeS), w + wmargin * 2 + 0.3, l + 12.1, 8, 2.2, 0.3)
-                        If BlankCheckValue(drow.Item("irai_zip"), TypeS.TypeS) = "" Then
+                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.Str), w + 0.3, l + 12.1, 8, 2.2, 0.3)
+                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.Str), w + wmargin + 0.3, l + 12.1, 8, 2.2, 0.3)
+                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.Str), w + wmargin * 2 + 0.3, l + 12.1, 8, 2.2, 0.3)
+                        If BlankCheckValue(drow.Item("irai_zip"), TypeS.Str) = "" Then
                             str = ""
                         Else
-                            str = "〒" & Mid(BlankCheckValue(drow.Item("irai_zip"), TypeS.TypeS), 1, 3) & "-" & Mid(BlankCheckValue(drow.Item("irai_zip"), TypeS.TypeS), 4)
+                            str = "〒" & Mid(BlankCheckValue(drow.Item("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(drow.Item("irai_zip"), TypeS.Str), 4)
                         End If
                         ls.stringLC(str, w + 0.3 + 3.4, l + 12.1, 8, 1.2, 0.3)
                         ls.stringLC(str, w + wmargin + 0.3 + 3.4, l + 12.1, 8, 1.2, 0.3)
                         ls.stringLC(str, w + wmargin * 2 + 0.3 + 3.4, l + 12.1, 8, 1.2, 0.3)
-                        str = BlankCheckValue(drow.Item("irai_add1"), TypeS.TypeS) + vbCrLf + BlankCheckValue(drow.Item("irai_add2"), TypeS.TypeS)
+                        str = BlankCheckValue(drow.Item("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(drow.Item("irai_add2"), TypeS.Str)
                         ls.stringLT(str, w + 0.3, l + 12.3, 9, 5, 0.6)
                         ls.stringLT(str, w + wmargin + 0.3, l + 12.3, 9, 5, 0.6)
                         ls.stringLT(str, w + wmargin * 2 + 0.3, l + 12.3, 9, 5, 0.6)
 
-                        str = BlankCheckValue(drow.Item("irai_name2"), TypeS.TypeS)
+                        str = BlankCheckValue(drow.Item("irai_name2"), TypeS.Str)
                         ls.stringLT(str, w + 0.3, l + 12.9, 9, 5, 0.3)
                         ls.stringLT(str, w + wmargin + 0.3, l + 12.9, 9, 5, 0.3)
                         ls.stringLT(str, w + wmargin * 2 + 0.3, l + 12.9, 9, 5, 0.3)
-                        str = BlankCheckValue(drow.Item("irai_name"), TypeS.TypeS) + " "
-                        Select Case BlankCheckValue(drow.Item("irai_keisyo"), TypeS.TypeS)
+                        str = BlankCheckValue(drow.Item("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(drow.Item("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 str = str & "様"
                             Case "002"
@@ -873,64 +873,64 @@ Public Class Cpt_A4_laser_hikae
 
                     Case "2"
                         '会社電話番号
-                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("company_tel"), TypeS.TypeS), w + 0.3, l + 12.1, 8, 2.2, 0.3)
-                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("company_tel"), TypeS.TypeS), w + wmargin + 0.3, l + 12.1, 8, 2.2, 0.3)
-                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("company_tel"), TypeS.TypeS), w + wmargin * 2 + 0.3, l + 12.1, 8, 2.2, 0.3)
+                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("company_tel"), TypeS.Str), w + 0.3, l + 12.1, 8, 2.2, 0.3)
+                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("company_tel"), TypeS.Str), w + wmargin + 0.3, l + 12.1, 8, 2.2, 0.3)
+                        ls.stringLC("TEL." + BlankCheckValue(drow.Item("company_tel"), TypeS.Str), w + wmargin * 2 + 0.3, l + 12.1, 8, 2.2, 0.3)
 
                         '会社郵便番号
-                        If BlankCheckValue(drow.Item("company_zip"), TypeS.TypeS) = "" Then
+                        If BlankCheckValue(drow.Item("company_zip"), TypeS.Str) = "" Then
                             str = ""
                         Else
-                            str = "〒" & Mid(BlankCheckValue(drow.Item("company_zip"), TypeS.TypeS), 1, 3) & "-" & Mid(BlankCheckValue(drow.Item("company_zip"), TypeS.TypeS), 4)
+                            str = "〒" & Mid(BlankCheckValue(drow.Item("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(drow.Item("company_zip"), TypeS.Str), 4)
                         End If
 
                         ls.stringLC(str, w + 0.3 + 3.4, l + 12.1, 8, 1.2, 0.3)
                         ls.stringLC(str, w + wmargin + 0.3 + 3.4, l + 12.1, 8, 1.2, 0.3)
                         ls.stringLC(str, w + wmargin * 2 + 0.3 + 3.4, l + 12.1, 8, 1.2, 0.3)
                         '会社住所
-                        str = BlankCheckValue(drow.Item("company_add1"), TypeS.TypeS) + vbCrLf + BlankCheckValue(drow.Item("company_add2"), TypeS.TypeS)
+                        str = BlankCheckValue(drow.Item("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(drow.Item("company_add2"), TypeS.Str)
 
                         ls.stringLT(str, w + 0.3, l + 12.3, 9, 5, 0.6)
                         ls.stringLT(str, w + wmargin + 0.3, l + 12.3, 9, 5, 0.6)
                         ls.stringLT(str, w + wmargin * 2 + 0.3, l + 12.3, 9, 5, 0.6)
 
-                        str = BlankCheckValue(drow.Item("company_name"), TypeS.TypeS)
+                        str = BlankCheckValue(drow.Item("company_name"), TypeS.Str)
                         ls.stringLT(str, w + 0.3, l + 12.9, 9, 5, 0.3)
                         ls.stringLT(str, w + wmargin + 0.3, l + 12.9, 9, 5, 0.3)
                         ls.stringLT(str, w + wmargin * 2 + 0.3, l + 12.9, 9, 5, 0.3)
 
                         '会社担当者
-                        str = BlankCheckValue(drow.Item("daihyo_name"), TypeS.TypeS) + " "
+                        str = BlankCheckValue(drow.Item("daihyo_name"), TypeS.Str) + " "
                         ls.stringLT(str, w + 0.3, l + 13.2, 10, 5, 0.3)
                         ls.stringLT(str, w + wmargin + 0.3, l + 13.2, 10, 5, 0.3)
                         ls.stringLT(str, w + wmargin * 2 + 0.3, l + 13.2, 10, 5, 0.3)
 
                 End Select
             Else
-                ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.TypeS), w + 0.3, l + 12.1, 8, 2.2, 0.3)
-                ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.TypeS), w + wmargin + 0.3, l + 12.1, 8, 2.2, 0.3)
-                ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.TypeS), w + wmargin * 2 + 0.3, l + 12.1, 8, 2.2, 0.3)
+                ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.Str), w + 0.3, l + 12.1, 8, 2.2, 0.3)
+                ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.Str), w + wmargin + 0.3, l + 12.1, 8, 2.2, 0.3)
+                ls.stringLC("TEL." + BlankCheckValue(drow.Item("irai_tel"), TypeS.Str), w + wmargin * 2 + 0.3, l + 12.1, 8, 2.2, 0.3)
                 '郵便番号表示
-                If BlankCheckValue(drow.Item("irai_zip"), TypeS.TypeS) = "" Then
+                If BlankCheckValue(drow.Item("irai_zip"), TypeS.Str) = "" Then
                     str = ""
                 Else
-                    str = "〒" & Mid(BlankCheckValue(drow.Item("irai_zip"), TypeS.TypeS), 1, 3) & "-" & Mid(BlankCheckValue(drow.Item("irai_zip"), TypeS.TypeS), 4)
+                    str = "〒" & Mid(BlankCheckValue(drow.Item("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(drow.Item("irai_zip"), TypeS.Str), 4)
                 End If
                 ls.stringLC(str, w + 0.3 + 3.4, l + 12.1, 8, 1.2, 0.3)
                 ls.stringLC(str, w + wmargin + 0.3 + 3.4, l + 12.1, 8, 1.2, 0.3)
                 ls.stringLC(str, w + wmargin * 2 + 0.3 + 3.4, l + 12.1, 8, 1.2, 0.3)
                 '住所
-                str = BlankCheckValue(drow.Item("irai_add1"), TypeS.TypeS) + vbCrLf + BlankCheckValue(drow.Item("irai_add2"), TypeS.TypeS)
+                str = BlankCheckValue(drow.Item("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(drow.Item("irai_add2"), TypeS.Str)
                 ls.stringLT(str, w + 0.3, l + 12.3, 9, 5, 0.6)
                 ls.stringLT(str, w + wmargin + 0.3, l + 12.3, 9, 5, 0.6)
                 ls.stringLT(str, w + wmargin * 2 + 0.3, l + 12.3, 9, 5, 0.6)
 
-                str = BlankCheckValue(drow.Item("irai_name2"), TypeS.TypeS)
+                str = BlankCheckValue(drow.Item("irai_name2"), TypeS.Str)
                 ls.stringLT(str, w + 0.3, l + 12.9, 9, 5, 0.3)
                 ls.stringLT(str, w + wmargin + 0.3, l + 12.9, 9, 5, 0.3)
                 ls.stringLT(str, w + wmargin * 2 + 0.3, l + 12.9, 9, 5, 0.3)
-                str = BlankCheckValue(drow.Item("irai_name"), TypeS.TypeS) + " "
-                Select Case BlankCheckValue(drow.Item("irai_keisyo"), TypeS.TypeS)
+                str = BlankCheckValue(drow.Item("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(drow.Item("irai_keisyo"), TypeS.Str)
                     Case "001"
                         str = str & "様"
                     Case "002"
@@ -948,7 +948,7 @@ Public Class Cpt_A4_laser_hikae
             End If
             str = ""
             If drow.Item("print_flg1").ToString = "1" Then
-                str = BlankCheckValue(BlankCheckValue(drow.Item("syohin_name1"), TypeS.TypeS) & IIf(BlankCheckValue(drow.Item("Syohin_su1"), TypeS.TypeN) = 0, "", " × " & BlankCheckValue(drow.Item("Syohin_su1"), TypeS.TypeN).ToString), TypeS.TypeS)
+                str = BlankCheckValue(BlankCheckValue(drow.Item("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(drow.Item("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(drow.Item("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                 ls.stringLT(str, w + 0.3, l + 13.5, 8, 7, 0.3)
                 ls.stringLT(str, w + wmargin + 0.3, l + 13.5, 8, 7, 0.3)
                 ls.stringLT(str, w + wmargin * 2 + 0.3, l + 13.5, 8, 7, 0.3)
@@ -956,7 +956,7 @@ Public Class Cpt_A4_laser_hikae
 
             str = ""
             If drow.Item("print_flg2").ToString = "1" Then
-                str = BlankCheckValue(BlankCheckValue(drow.Item("syohin_name2"), TypeS.TypeS) & IIf(BlankCheckValue(drow.Item("Syohin_su2"), TypeS.TypeN) = 0, "", " × " & BlankCheckValue(drow.Item("Syohin_su2"), TypeS.TypeN).ToString), TypeS.TypeS)
+                str = BlankCheckValue(BlankCheckValue(drow.Item("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(drow.Item("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(drow.Item("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                 ls.stringLT(str, w + 0.3, l + 13.8, 8, 7, 0.3)
                 ls.stringLT(str, w + wmargin + 0.3, l + 13.8, 8, 7, 0.3)
                 ls.stringLT(str, w + wmargin * 2 + 0.3, l + 13.8, 8, 7, 0.3)
@@ -964,7 +964,7 @@ Public Class Cpt_A4_laser_hikae
 
             str = ""
             If drow.Item("print_flg3").ToString = "1" Then
-                str = BlankCheckValue(BlankCheckValue(drow.Item("syohin_name3"), TypeS.TypeS) & IIf(BlankCheckValue(drow.Item("Syohin_su3"), TypeS.TypeN) = 0, "", " × " & BlankCheckValue(drow.Item("Syohin_su3"), TypeS.TypeN).ToString), TypeS.TypeS)
+                str = BlankCheckValue(BlankCheckValue(drow.Item("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(drow.Item("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(drow.Item("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                 ls.stringLT(str, w + 0.3, l + 14.1, 8, 7, 0.3)
                 ls.stringLT(str, w + wmargin + 0.3, l + 14.1, 8, 7, 0.3)
                 ls.stringLT(str, w + wmargin * 2 + 0.3, l + 14.1, 8, 7, 0.3)
@@ -973,7 +973,7 @@ Public Class Cpt_A4_laser_hikae
 
             str = ""
             If drow.Item("tekiyo_print_kbn").ToString = "1" Then
-                str = BlankCheckValue(drow.Item("tekiyo"), TypeS.TypeS)
+                str = BlankCheckValue(drow.Item("tekiyo"), TypeS.Str)
                 ls.stringLT(str, w + 0.3, l + 14.4, 8, 7, 0.3)
                 ls.stringLT(str, w + wmargin + 0.3, l + 14.4, 8, 7, 0.3)
                 ls.stringLT(str, w + wmargin * 2 + 0.3, l + 14.4, 8, 7, 0.3)
@@ -982,7 +982,7 @@ Public Class Cpt_A4_laser_hikae
 
             str = ""
             If drow.Item("nosi_print_kbn").ToString = "1" Then
-                str = BlankCheckValue(drow.Item("nosi"), TypeS.TypeS)
+                str = BlankCheckValue(drow.Item("nosi"), TypeS.Str)
                 ls.stringLT(str, w + 0.3, l + 14.7, 8, 7, 0.3)
                 ls.stringLT(str, w + wmargin + 0.3, l + 14.7, 8, 7, 0.3)
                 ls.stringLT(str, w + wmargin * 2 + 0.3, l + 14.7, 8, 7, 0.3)
@@ -1021,16 +1021,16 @@ Public Class Cpt_A4_laser_hikae
 
             '日付
             If drow.Item("ukedt_print_kbn").ToString = "1" Then
-                ls.stringCC(BlankCheckValue(drow.Item("ukedt_yy"), TypeS.TypeS).ToString.PadLeft(4, " "c).Substring(2, 2), w + 7.0, l + 10, 0.4, 0.3, 6)
-                ls.stringCC(BlankCheckValue(drow.Item("ukedt_mm"), TypeS.TypeS).ToString.PadLeft(2, " "c), w + 7.6, l + 10, 0.4, 0.3, 6)
-                ls.stringCC(BlankCheckValue(drow.Item("ukedt_dd"), TypeS.TypeS).ToString.PadLeft(2, " "c), w + 8.2, l + 10, 0.4, 0.3, 6)
-                ls.stringCC(BlankCheckValue(drow.Item("ukedt_yy"), TypeS.TypeS).ToString.PadLeft(4, " "c).Substring(2, 2), w + wmargin + 7.0, l + 10, 0.4, 0.3, 6)
-                ls.stringCC(BlankCheckValue(drow.Item("ukedt_mm"), TypeS.TypeS).ToString.PadLeft(2, " "c), w + wmargin + 7.6, l + 10, 0.4, 0.3, 6)
-                ls.stringCC(BlankCheckValue(drow.Item("ukedt_dd"), TypeS.TypeS).ToString.PadLeft(2, " "c), w + wmargin + 8.2, l + 10, 0.4, 0.3, 6)
+                ls.stringCC(BlankCheckValue(drow.Item("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), w + 7.0, l + 10, 0.4, 0.3, 6)
+                ls.stringCC(BlankCheckValue(drow.Item("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), w + 7.6, l + 10, 0.4, 0.3, 6)
+                ls.stringCC(BlankCheckValue(drow.Item("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), w + 8.2, l + 10, 0.4, 0.3, 6)
+                ls.stringCC(BlankCheckValue(drow.Item("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), w + wmargin + 7.0, l + 10, 0.4, 0.3, 6)
+                ls.stringCC(BlankCheckValue(drow.Item("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), w + wmargin + 7.6, l + 10, 0.4, 0.3, 6)
+                ls.stringCC(BlankCheckValue(drow.Item("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), w + wmargin + 8.2, l + 10, 0.4, 0.3, 6)
 
-                ls.stringCC(BlankCheckValue(drow.Item("ukedt_yy"), TypeS.TypeS).ToString.PadLeft(4, " "c).Substring(2, 2), w + wmargin * 2 + 7.0, l + 10, 0.4, 0.3, 6)
-                ls.stringCC(BlankCheckValue(drow.Item("ukedt_mm"), TypeS.TypeS).ToString.PadLeft(2, " "c), w + wmargin * 2 + 7.6, l + 10, 0.4, 0.3, 6)
-                ls.stringCC(BlankCheckValue(drow.Item("ukedt_dd"), TypeS.TypeS).ToString.PadLeft(2, " "c), w + wmargin * 2 + 8.2, l + 10, 0.4, 0.3, 6)
+                ls.stringCC(BlankCheckValue(drow.Item("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), w + wmargin * 2 + 7.0, l + 10, 0.4, 0.3, 6)
+                ls.stringCC(BlankCheckValue(drow.Item("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), w + wmargin * 2 + 7.6, l + 10, 0.4, 0.3, 6)
+                ls.stringCC(BlankCheckValue(drow.Item("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), w + wmargin * 2 + 8.2, l + 10, 0.4, 0.3, 6)
             End If
             '
             If drow.Item("haitatu_print_kbn").ToString = "1" Then
@@ -1115,7 +1115,7 @@ Public Class Cpt_A4_laser_hikae
 
             str = ""
             'ＬＣ
-            str = BlankCheckValue(drow.Item("lcd"), TypeS.TypeS)
+            str = BlankCheckValue(drow.Item("lcd"), TypeS.Str)
             ls.stringLT(str, w + 0.2, l + 15.8, 7, 1, 0.3)
             ls.stringLT(str, w + wmargin + 0.2, l + 15.8, 7, 1, 0.3)
             ls.stringLT(str, w + wmargin * 2 + 0.2, l + 15.8, 7, 1, 0.3)

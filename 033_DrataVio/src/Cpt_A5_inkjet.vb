@@ -842,7 +842,7 @@ Public Class Cpt_A5_inkjet
             ' Each product line has its own print_flg. The quantity is appended as " × n" only
             ' when it is not 0. Example: quantity 3 gives "name × 3", and 0 gives the name alone.
             If dr("print_flg1").ToString = "1" Then
-                candl = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Long) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.Long).ToString), TypeS.Str)
+                candl = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                 pcls.stringLT(candl, line_x + 1.6, line_y + 5.5, 10, 4, 0.45)
                 pcls.stringLT(candl, line_x + 1.6, line_y + 5.6 + 7.4, 8, 7, 0.2)
                 If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
@@ -853,7 +853,7 @@ Public Class Cpt_A5_inkjet
 
             candl = ""
             If dr("print_flg2").ToString = "1" Then
-                candl = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Long) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.Long).ToString), TypeS.Str)
+                candl = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                 pcls.stringLT(candl, line_x + 1.6, line_y + 5.9, 10, 4, 0.45)
                 pcls.stringLT(candl, line_x + 1.6, line_y + 5.8 + 7.4, 8, 7, 0.2)
                 If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
@@ -864,7 +864,7 @@ Public Class Cpt_A5_inkjet
 
             candl = ""
             If dr("print_flg3").ToString = "1" Then
-                candl = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Long) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.Long).ToString), TypeS.Str)
+                candl = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                 pcls.stringLT(candl, line_x + 1.6, line_y + 6.3, 10, 4, 0.45)
                 pcls.stringLT(candl, line_x + 1.6, line_y + 6.0 + 7.4, 8, 7, 0.2)
                 If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
@@ -1178,19 +1178,19 @@ Public Class Cpt_A5_inkjet
 
             candl = ""
             If dr("print_flg1").ToString = "1" Then
-                candl = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Long) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.Long).ToString), TypeS.Str)
+                candl = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                 pcls.stringLT(candl, line_x + 11.6, line_y + 4.4, 8, 5.6, 0.3)
             End If
 
             candl = ""
             If dr("print_flg2").ToString = "1" Then
-                candl = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Long) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.Long).ToString), TypeS.Str)
+                candl = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                 pcls.stringLT(candl, line_x + 11.6, line_y + 4.7, 8, 5.6, 0.3)
             End If
 
             candl = ""
             If dr("print_flg3").ToString = "1" Then
-                candl = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Long) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.Long).ToString), TypeS.Str)
+                candl = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                 pcls.stringLT(candl, line_x + 11.6, line_y + 5.0, 8, 5.6, 0.3)
             End If
 

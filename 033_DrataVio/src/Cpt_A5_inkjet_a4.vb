@@ -190,20 +190,20 @@ Public Class Cpt_A5_inkjet_a4
                 dttmp.ReadXml(My.Application.Info.DirectoryPath & "\fixb2print-" & ClsGloval.gs_company & ".xml")
                 If dttmp.Tables.Count > 0 Then
                     For Each dr As DataRow In dttmp.Tables(0).Rows
-                        If BlankCheckValue(dr("prtno"), TypeS.Char).ToString = "239" Then
+                        If BlankCheckValue(dr("prtno"), TypeS.Str).ToString = "239" Then
                             ' This is the layout pd_PrintPage reads: 0 prtno, 1 x, 2 y, 3 x1, 4
                             ' y1, 5 wid, 6 heig, 7 syurui, 8 moji, 9 mojisize.
                             Dim space_item(9) As String
-                            space_item(0) = BlankCheckValue(dr("prtno"), TypeS.Char).ToString
-                            space_item(1) = BlankCheckValue(dr("x"), TypeS.Char).ToString
-                            space_item(2) = BlankCheckValue(dr("y"), TypeS.Char).ToString
-                            space_item(3) = BlankCheckValue(dr("x1"), TypeS.Char).ToString
-                            space_item(4) = BlankCheckValue(dr("y1"), TypeS.Char).ToString
-                            space_item(5) = BlankCheckValue(dr("wid"), TypeS.Char).ToString
-                            space_item(6) = BlankCheckValue(dr("heig"), TypeS.Char).ToString
-                            space_item(7) = BlankCheckValue(dr("syurui"), TypeS.Char).ToString
-                            space_item(8) = BlankCheckValue(dr("moji"), TypeS.Char).ToString
-                            space_item(9) = BlankCheckValue(dr("mojisize"), TypeS.Char).ToString
+                            space_item(0) = BlankCheckValue(dr("prtno"), TypeS.Str).ToString
+                            space_item(1) = BlankCheckValue(dr("x"), TypeS.Str).ToString
+                            space_item(2) = BlankCheckValue(dr("y"), TypeS.Str).ToString
+                            space_item(3) = BlankCheckValue(dr("x1"), TypeS.Str).ToString
+                            space_item(4) = BlankCheckValue(dr("y1"), TypeS.Str).ToString
+                            space_item(5) = BlankCheckValue(dr("wid"), TypeS.Str).ToString
+                            space_item(6) = BlankCheckValue(dr("heig"), TypeS.Str).ToString
+                            space_item(7) = BlankCheckValue(dr("syurui"), TypeS.Str).ToString
+                            space_item(8) = BlankCheckValue(dr("moji"), TypeS.Str).ToString
+                            space_item(9) = BlankCheckValue(dr("mojisize"), TypeS.Str).ToString
                             fixprintdata.Add(space_item)
                         End If
 
@@ -221,18 +221,18 @@ Public Class Cpt_A5_inkjet_a4
                     dttmp.ReadXml(My.Application.Info.DirectoryPath & "\fixb2print.xml")
                     If dttmp.Tables.Count > 0 Then
                         For Each dr As DataRow In dttmp.Tables(0).Rows
-                            If BlankCheckValue(dr("prtno"), TypeS.Char).ToString = "239" Then
+                            If BlankCheckValue(dr("prtno"), TypeS.Str).ToString = "239" Then
                                 Dim space_item(9) As String
-                                space_item(0) = BlankCheckValue(dr("prtno"), TypeS.Char).ToString
-                                space_item(1) = BlankCheckValue(dr("x"), TypeS.Char).ToString
-                                space_item(2) = BlankCheckValue(dr("y"), TypeS.Char).ToString
-                                space_item(3) = BlankCheckValue(dr("x1"), TypeS.Char).ToString
-                                space_item(4) = BlankCheckValue(dr("y1"), TypeS.Char).ToString
-                                space_item(5) = BlankCheckValue(dr("wid"), TypeS.Char).ToString
-                                space_item(6) = BlankCheckValue(dr("heig"), TypeS.Char).ToString
-                                space_item(7) = BlankCheckValue(dr("syurui"), TypeS.Char).ToString
-                                space_item(8) = BlankCheckValue(dr("moji"), TypeS.Char).ToString
-                                space_item(9) = BlankCheckValue(dr("mojisize"), TypeS.Char).ToString
+                                space_item(0) = BlankCheckValue(dr("prtno"), TypeS.Str).ToString
+                                space_item(1) = BlankCheckValue(dr("x"), TypeS.Str).ToString
+                                space_item(2) = BlankCheckValue(dr("y"), TypeS.Str).ToString
+                                space_item(3) = BlankCheckValue(dr("x1"), TypeS.Str).ToString
+                                space_item(4) = BlankCheckValue(dr("y1"), TypeS.Str).ToString
+                                space_item(5) = BlankCheckValue(dr("wid"), TypeS.Str).ToString
+                                space_item(6) = BlankCheckValue(dr("heig"), TypeS.Str).ToString
+                                space_item(7) = BlankCheckValue(dr("syurui"), TypeS.Str).ToString
+                                space_item(8) = BlankCheckValue(dr("moji"), TypeS.Str).ToString
+                                space_item(9) = BlankCheckValue(dr("mojisize"), TypeS.Str).ToString
                                 fixprintdata.Add(space_item)
                             End If
 
@@ -338,7 +338,7 @@ Public Class Cpt_A5_inkjet_a4
             ' With haso_print_kbn "1", the m_company details go in the upper area and both lower
             ' frames are the fixed ones. The third copy of each field, the ones offset by +9 to
             ' +10 units, is then skipped throughout the label.
-            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Then
+            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Then
                 '送り状印刷区分が１なら保持者を印字しない
                 Select Case dr("cool_kbn").ToString
                     Case "1"
@@ -357,21 +357,21 @@ Public Class Cpt_A5_inkjet_a4
                 e.Graphics.DrawImage(My.Resources.FrameIrainushiHikaeInkJet, CType(dts * 10 + leftmargin, Single) + 5.05F, CType((dte * 10) + topmargin - 4 + 95, Single), 99.5F, 53)
                 e.Graphics.DrawImage(My.Resources.FrameShukkaMotoInfoRightInkJet, CType(dts * 10 + leftmargin, Single) + 105.7F, CType((dte * 10) + topmargin - 4 + 95, Single), 102, 53)
 
-                If BlankCheckValue(dr("company_name"), TypeS.Char).ToString <> "" Then
+                If BlankCheckValue(dr("company_name"), TypeS.Str).ToString <> "" Then
                     ' An empty company_name falls back to daihyo_name.
-                    cst.stringLT(BlankCheckValue(dr("company_name"), TypeS.Char).ToString, dts + 13, dte + 10.1, 12, 6, 0.7)
+                    cst.stringLT(BlankCheckValue(dr("company_name"), TypeS.Str).ToString, dts + 13, dte + 10.1, 12, 6, 0.7)
                 Else
-                    cst.stringLT(BlankCheckValue(dr("daihyo_name"), TypeS.Char).ToString, dts + 13, dte + 10.1, 12, 6, 0.7)
+                    cst.stringLT(BlankCheckValue(dr("daihyo_name"), TypeS.Str).ToString, dts + 13, dte + 10.1, 12, 6, 0.7)
                 End If
 
-                cst.stringLT(BlankCheckValue(dr("company_add1"), TypeS.Char).ToString + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Char).ToString, dts + 13, dte + 10.8, 12, 6, 1.5)
+                cst.stringLT(BlankCheckValue(dr("company_add1"), TypeS.Str).ToString + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Str).ToString, dts + 13, dte + 10.8, 12, 6, 1.5)
 
-                cst.stringLT(BlankCheckValue(dr("company_tel"), TypeS.Char).ToString, dts + 13, dte + 12.1, 12, 6, 0.7)
+                cst.stringLT(BlankCheckValue(dr("company_tel"), TypeS.Str).ToString, dts + 13, dte + 12.1, 12, 6, 0.7)
 
-                If BlankCheckValue(dr("ukeno_print_kbn"), TypeS.Char).ToString = "1" Then
+                If BlankCheckValue(dr("ukeno_print_kbn"), TypeS.Str).ToString = "1" Then
                     '受付№
                     'Blankcheckvalueでブランク変換
-                    cst.stringLT("受付№:" & BlankCheckValue(dr("Denno"), TypeS.Char) & "-" & BlankCheckValue(dr("sort_no"), TypeS.Char), dts + 13, dte + 12.8, 7, 2.8, 0.4)
+                    cst.stringLT("受付№:" & BlankCheckValue(dr("Denno"), TypeS.Str) & "-" & BlankCheckValue(dr("sort_no"), TypeS.Str), dts + 13, dte + 12.8, 7, 2.8, 0.4)
                 End If
 
             Else
@@ -387,13 +387,13 @@ Public Class Cpt_A5_inkjet_a4
                 ' The slip is drawn only when toiawase is non-empty. With kakunin "on" and an
                 ' empty toiawase, the lower-right area gets neither the slip nor a frame.
                 If kakunin = "on" Then
-                    eigyousyoText = BlankCheckValue(dr("toiawase"), TypeS.Char)
+                    eigyousyoText = BlankCheckValue(dr("toiawase"), TypeS.Str)
                     If eigyousyoText <> "" Then
 
                         'タイトル
                         cst.stringLT("発送元確認票", dts + 11, dte + 9.5, 11, 2.3, 0.4)
 
-                        cst.stringLT("受付№:" & BlankCheckValue(dr("Denno"), TypeS.Char) & "-" & BlankCheckValue(dr("sort_no"), TypeS.Char), dts + 13.5, dte + 9.55, 7, 2.8, 0.4)
+                        cst.stringLT("受付№:" & BlankCheckValue(dr("Denno"), TypeS.Str) & "-" & BlankCheckValue(dr("sort_no"), TypeS.Str), dts + 13.5, dte + 9.55, 7, 2.8, 0.4)
                         ' toiawase needs at least 12 characters and is shown as three groups of
                         ' four, so 111111111111 becomes 1111-1111-1111. A shorter non-empty value
                         ' throws here, and the same applies at every later grouping.
@@ -402,7 +402,7 @@ Public Class Cpt_A5_inkjet_a4
                         '列5
                         cst.stringLT("メモ:", dts + 11, dte + 10.05, 11, 2.3, 0.4)
 
-                        cst.stringLT(BlankCheckValue(dr("tekiyo"), TypeS.Char), dts + 12.0, dte + 10.05, 11, 8, 1)
+                        cst.stringLT(BlankCheckValue(dr("tekiyo"), TypeS.Str), dts + 12.0, dte + 10.05, 11, 8, 1)
 
                         Dim a128code As GrapeCity.Win.BarCode.GcBarCode = New GrapeCity.Win.BarCode.GcBarCode()
                         a128code.Type = GrapeCity.Win.BarCode.ValueType.BarType.CODE128
@@ -429,9 +429,9 @@ Public Class Cpt_A5_inkjet_a4
                         cst.stringLT("ご依頼主:", dts + 11, dte + 12.4, 6, 2.3, 0.3)
                         tran_title = ""
 
-                        tran_title = BlankCheckValue(dr("irai_name"), TypeS.Char) + " "
+                        tran_title = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
 
-                        Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Char)
+                        Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 tran_title = tran_title + "様"
                             Case "002"
@@ -449,9 +449,9 @@ Public Class Cpt_A5_inkjet_a4
                         cst.stringLT("お届け先:", dts + 11, dte + 13, 6, 2.3, 0.4)
                         tran_title = ""
 
-                        tran_title = BlankCheckValue(dr("todoke_name"), TypeS.Char) + " "
+                        tran_title = BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
 
-                        Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Char)
+                        Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                             Case "001"
                                 tran_title = tran_title + "様"
                             Case "002"
@@ -476,7 +476,7 @@ Public Class Cpt_A5_inkjet_a4
 
             ' An empty siwake_cd skips the sorting block entirely: no yellow fill, barcode or
             ' text.
-            If BlankCheckValue(dr("siwake_cd").ToString, TypeS.Char) = "" Then
+            If BlankCheckValue(dr("siwake_cd").ToString, TypeS.Str) = "" Then
                 si_work7 = ""
             Else
                 ' siwake_cd needs at least 7 characters. The first character is dropped and the
@@ -528,62 +528,62 @@ Public Class Cpt_A5_inkjet_a4
             printText = ""
 
 
-            cst.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Char), dts + 1.6, dte + 1.2, 9.5, 3.5, 0.5)
+            cst.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str), dts + 1.6, dte + 1.2, 9.5, 3.5, 0.5)
             ' The +7.9 copy of each field sits in the lower part of the same label. The copies
             ' offset a further +9 to +10 units to the right are the ones suppressed by
             ' haso_print_kbn "1" or kakunin "on".
-            cst.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Char), dts + 1.6, dte + 1.5 + 7.9, 9.5, 3.5, 0.5)
+            cst.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str), dts + 1.6, dte + 1.5 + 7.9, 9.5, 3.5, 0.5)
 
-            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                 '送り状印刷区分が１なら保持者を印字しない
             Else
-                cst.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Char), dts + 1.6 + 10, dte + 1.5 + 7.9, 9.5, 3.5, 0.5)
+                cst.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str), dts + 1.6 + 10, dte + 1.5 + 7.9, 9.5, 3.5, 0.5)
             End If
 
 
-            If BlankCheckValue(dr("todoke_zip"), TypeS.Char) = "" Then
+            If BlankCheckValue(dr("todoke_zip"), TypeS.Str) = "" Then
                 printText = ""
             Else
                 ' Mid does not throw on short values. 9999999 prints as 〒999-9999, while a
                 ' three-character zip prints with nothing after the hyphen.
-                printText = "〒" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Char), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Char), 4)
+                printText = "〒" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 4)
             End If
 
             cst.stringLT(printText, dts + 4.8, dte + 1.2, 9.5, 2, 0.5)
             cst.stringLT(printText, dts + 4.6, dte + 1.5 + 7.9, 9.5, 2, 0.3)
 
-            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                 '送り状印刷区分が１なら保持者を印字しない
             Else
                 cst.stringLT(printText, dts + 4.6 + 10, dte + 1.5 + 7.9, 9.5, 2, 0.3)
             End If
 
 
-            printText = BlankCheckValue(dr("todoke_add1"), TypeS.Char) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.Char)
+            printText = BlankCheckValue(dr("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.Str)
             cst.stringLT(printText, dts + 1.6, dte + 1.6, 12, 5.5, 0.8)
             cst.stringLT(printText, dts + 1.6, dte + 1.9 + 7.9, 10, 5.5, 0.8)
 
-            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                 '送り状印刷区分が１なら保持者を印字しない
             Else
                 cst.stringLT(printText, dts + 1.6 + 10, dte + 1.9 + 7.9, 10, 5.5, 0.8)
             End If
 
 
-            printText = BlankCheckValue(dr("todoke_name2"), TypeS.Char)
+            printText = BlankCheckValue(dr("todoke_name2"), TypeS.Str)
             cst.stringLT(printText, dts + 1.6, dte + 2.6, 11, 5.5, 0.5)
             cst.stringLT(printText, dts + 1.6, dte + 2.7 + 7.9, 10, 5.5, 0.4)
-            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                 '送り状印刷区分が１なら保持者を印字しない
             Else
                 cst.stringLT(printText, dts + 1.6 + 10, dte + 2.7 + 7.9, 10, 5.5, 0.4)
             End If
 
 
-            printText = BlankCheckValue(dr("todoke_name"), TypeS.Char) + " "
+            printText = BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
 
 
-            Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Char)
+            Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     printText = printText + "様"
                 Case "002"
@@ -599,7 +599,7 @@ Public Class Cpt_A5_inkjet_a4
             cst.stringLT(printText, dts + 1.6, dte + 3.1, 12, 6, 0.7)
             cst.stringLT(printText, dts + 1.6, dte + 3.1 + 7.9, 10, 6, 0.5)
 
-            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                 '送り状印刷区分が１なら保持者を印字しない
             Else
                 cst.stringLT(printText, dts + 1.6 + 10, dte + 3.1 + 7.9, 10, 6, 0.5)
@@ -616,46 +616,46 @@ Public Class Cpt_A5_inkjet_a4
                 Dim strTMP As String = dr("irai_print_kbn").ToString
                 Select Case strTMP
                     Case "1"
-                        cst.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Char), dts + 1.6, dte + 3.8, 11, 2.2, 0.3)
-                        cst.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Char), dts + 1.6, dte + 4.1 + 7.4, 11, 2.2, 0.3)
-                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                        cst.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), dts + 1.6, dte + 3.8, 11, 2.2, 0.3)
+                        cst.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), dts + 1.6, dte + 4.1 + 7.4, 11, 2.2, 0.3)
+                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                             '送り状印刷区分が１なら保持者を印字しない
                         Else
-                            cst.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Char), dts + 1.6 + 10, dte + 4.1 + 7.4, 11, 2.2, 0.3)
+                            cst.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), dts + 1.6 + 10, dte + 4.1 + 7.4, 11, 2.2, 0.3)
                         End If
 
 
                         '枠下列2
 
-                        If BlankCheckValue(dr("irai_zip"), TypeS.Char) = "" Then
+                        If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                             printText = ""
                         Else
-                            printText = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Char), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Char), 4)
+                            printText = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                         End If
 
 
                         cst.stringLT(printText, dts + 5.1, dte + 3.8, 11, 1.2, 0.3)
                         cst.stringLT(printText, dts + 5.1, dte + 4.1 + 7.4, 11, 1.2, 0.3)
-                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                             '送り状印刷区分が１なら保持者を印字しない
                         Else
                             cst.stringLT(printText, dts + 5.1 + 9, dte + 4.1 + 7.4, 11, 1.2, 0.3)
                         End If
 
 
-                        printText = BlankCheckValue(dr("irai_add1"), TypeS.Char)
-                        If BlankCheckValue(dr("irai_add2"), TypeS.Char).ToString <> "" Then
-                            printText = printText + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Char)
+                        printText = BlankCheckValue(dr("irai_add1"), TypeS.Str)
+                        If BlankCheckValue(dr("irai_add2"), TypeS.Str).ToString <> "" Then
+                            printText = printText + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                         End If
 
                         'japanese character collision prevention
-                        If BlankCheckValue(dr("irai_name2"), TypeS.Char).ToString <> "" Then
+                        If BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString <> "" Then
                             ' When a second name line follows, the address gets 0.6 instead of
                             ' 0.9. Starting at dte + 4.1, it then ends at 4.7, where irai_name2
                             ' begins.
                             cst.stringLT(printText, dts + 1.6, dte + 4.1, 11, 5, 0.6)
                             cst.stringLT(printText, dts + 1.6, dte + 4.4 + 7.4, 10, 5, 0.6)
-                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                                 '送り状印刷区分が１なら保持者を印字しない
                             Else
                                 cst.stringLT(printText, dts + 1.6 + 10, dte + 4.4 + 7.4, 10, 4, 0.6)
@@ -666,7 +666,7 @@ Public Class Cpt_A5_inkjet_a4
                             cst.stringLT(printText, dts + 1.6, dte + 4.4 + 7.4, 10, 5, 0.9)
 
 
-                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                                 '送り状印刷区分が１なら保持者を印字しない
                             Else
                                 cst.stringLT(printText, dts + 1.6 + 10, dte + 4.4 + 7.4, 10, 4, 0.9)
@@ -676,21 +676,21 @@ Public Class Cpt_A5_inkjet_a4
 
                         '枠下列3
                         '7mmまで
-                        printText = BlankCheckValue(dr("irai_name2"), TypeS.Char)
+                        printText = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                         cst.stringLT(printText, dts + 1.6, dte + 4.7, 11, 5, 0.3)
                         cst.stringLT(printText, dts + 1.6, dte + 5.0 + 7.4, 11, 5, 0.3)
 
-                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                             '送り状印刷区分が１なら保持者を印字しない
                         Else
                             cst.stringLT(printText, dts + 1.6 + 10, dte + 5.0 + 7.4, 11, 4, 0.3)
                         End If
 
-                        printText = BlankCheckValue(dr("irai_name"), TypeS.Char) + " "
+                        printText = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
 
                         ' Unknown or empty keisyo codes get the same suffix as "001". The same
                         ' mapping is repeated for every name on the label.
-                        Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Char)
+                        Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 printText = printText + "様"
                             Case "002"
@@ -703,11 +703,11 @@ Public Class Cpt_A5_inkjet_a4
                                 printText = printText + "様"
                         End Select
 
-                        If BlankCheckValue(dr("irai_name2"), TypeS.Char).ToString <> "" Then
+                        If BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString <> "" Then
                             cst.stringLT(printText, dts + 1.6, dte + 5, 11, 5, 0.5)
                             cst.stringLT(printText, dts + 1.6, dte + 5.3 + 7.4, 11, 7, 0.3)
 
-                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                                 '送り状印刷区分が１なら保持者を印字しない
                             Else
                                 cst.stringLT(printText, dts + 1.6 + 10, dte + 5.3 + 7.4, 11, 6, 0.3)
@@ -716,7 +716,7 @@ Public Class Cpt_A5_inkjet_a4
                             cst.stringLT(printText, dts + 1.6, dte + 5, 11, 5, 0.5)
                             cst.stringLT(printText, dts + 1.6, dte + 5.2 + 7.4, 11, 7, 0.4)
 
-                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                                 '送り状印刷区分が１なら保持者を印字しない
                             Else
                                 cst.stringLT(printText, dts + 1.6 + 10, dte + 5.25 + 7.4, 11, 6, 0.4)
@@ -726,45 +726,45 @@ Public Class Cpt_A5_inkjet_a4
                     ' second name line and daihyo_name takes the name line.
                     Case "2"
                         '0.4mmまで
-                        cst.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Char), dts + 1.6, dte + 3.8, 11, 2.2, 0.3)
-                        cst.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Char), dts + 1.6, dte + 4.1 + 7.4, 11, 2.2, 0.3)
+                        cst.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str), dts + 1.6, dte + 3.8, 11, 2.2, 0.3)
+                        cst.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str), dts + 1.6, dte + 4.1 + 7.4, 11, 2.2, 0.3)
 
-                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                             '送り状印刷区分が１なら保持者を印字しない
                         Else
-                            cst.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Char), dts + 1.6 + 10, dte + 4.1 + 7.4, 11, 2.2, 0.3)
+                            cst.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str), dts + 1.6 + 10, dte + 4.1 + 7.4, 11, 2.2, 0.3)
                         End If
 
 
                         '枠下列2
 
-                        If BlankCheckValue(dr("company_zip"), TypeS.Char) = "" Then
+                        If BlankCheckValue(dr("company_zip"), TypeS.Str) = "" Then
                             printText = ""
                         Else
-                            printText = "〒" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Char), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Char), 4)
+                            printText = "〒" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 4)
                         End If
 
 
                         cst.stringLT(printText, dts + 5.1, dte + 3.8, 11, 1.2, 0.3)
                         cst.stringLT(printText, dts + 5.1, dte + 4.1 + 7.4, 11, 1.2, 0.3)
 
-                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                             '送り状印刷区分が１なら保持者を印字しない
                         Else
                             cst.stringLT(printText, dts + 5.1 + 9, dte + 4.1 + 7.4, 11, 1.2, 0.3)
                         End If
 
-                        printText = BlankCheckValue(dr("company_add1"), TypeS.Char)
-                        If BlankCheckValue(dr("company_add2"), TypeS.Char).ToString <> "" Then
-                            printText = printText + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Char)
+                        printText = BlankCheckValue(dr("company_add1"), TypeS.Str)
+                        If BlankCheckValue(dr("company_add2"), TypeS.Str).ToString <> "" Then
+                            printText = printText + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Str)
                         End If
 
                         'japanese character collision prevention
-                        If BlankCheckValue(dr("company_name"), TypeS.Char).ToString <> "" Then
+                        If BlankCheckValue(dr("company_name"), TypeS.Str).ToString <> "" Then
                             cst.stringLT(printText, dts + 1.6, dte + 4.1, 11, 5, 0.6)
                             cst.stringLT(printText, dts + 1.6, dte + 4.4 + 7.4, 10, 5, 0.6)
 
-                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                                 '送り状印刷区分が１なら保持者を印字しない
                             Else
                                 cst.stringLT(printText, dts + 1.6 + 10, dte + 4.4 + 7.4, 10, 4, 0.6)
@@ -773,7 +773,7 @@ Public Class Cpt_A5_inkjet_a4
                             cst.stringLT(printText, dts + 1.6, dte + 4.1, 11, 5, 0.9)
                             cst.stringLT(printText, dts + 1.6, dte + 4.4 + 7.4, 10, 5, 0.9)
 
-                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                                 '送り状印刷区分が１なら保持者を印字しない
                             Else
                                 cst.stringLT(printText, dts + 1.6 + 10, dte + 4.4 + 7.4, 10, 4, 0.9)
@@ -781,24 +781,24 @@ Public Class Cpt_A5_inkjet_a4
                         End If
 
                         '7mmまで
-                        printText = BlankCheckValue(dr("company_name"), TypeS.Char)
+                        printText = BlankCheckValue(dr("company_name"), TypeS.Str)
                         cst.stringLT(printText, dts + 1.6, dte + 4.7, 11, 5, 0.3)
                         cst.stringLT(printText, dts + 1.6, dte + 5.0 + 7.4, 11, 5, 0.3)
 
-                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                             '送り状印刷区分が１なら保持者を印字しない
                         Else
                             cst.stringLT(printText, dts + 1.6 + 10, dte + 5.0 + 7.4, 11, 4, 0.3)
                         End If
 
                         ' daihyo_name gets no keisyo suffix, only the trailing space.
-                        printText = BlankCheckValue(dr("daihyo_name"), TypeS.Char) + " "
+                        printText = BlankCheckValue(dr("daihyo_name"), TypeS.Str) + " "
 
-                        If BlankCheckValue(dr("company_name"), TypeS.Char).ToString <> "" Then
+                        If BlankCheckValue(dr("company_name"), TypeS.Str).ToString <> "" Then
                             cst.stringLT(printText, dts + 1.6, dte + 5, 11, 5, 0.5)
                             cst.stringLT(printText, dts + 1.6, dte + 5.3 + 7.4, 11, 7, 0.3)
 
-                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                                 '送り状印刷区分が１なら保持者を印字しない
                             Else
                                 cst.stringLT(printText, dts + 1.6 + 10, dte + 5.3 + 7.4, 11, 6, 0.3)
@@ -807,7 +807,7 @@ Public Class Cpt_A5_inkjet_a4
                             cst.stringLT(printText, dts + 1.6, dte + 5, 11, 5, 0.5)
                             cst.stringLT(printText, dts + 1.6, dte + 5.2 + 7.4, 11, 7, 0.4)
 
-                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                                 '送り状印刷区分が１なら保持者を印字しない
                             Else
                                 cst.stringLT(printText, dts + 1.6 + 10, dte + 5.25 + 7.4, 11, 6, 0.4)
@@ -820,46 +820,46 @@ Public Class Cpt_A5_inkjet_a4
 
                 '0.4mmまで
 
-                cst.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Char), dts + 1.6, dte + 3.8, 11, 2.2, 0.3)
-                cst.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Char), dts + 1.6, dte + 4.1 + 7.4, 11, 2.2, 0.3)
-                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                cst.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), dts + 1.6, dte + 3.8, 11, 2.2, 0.3)
+                cst.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), dts + 1.6, dte + 4.1 + 7.4, 11, 2.2, 0.3)
+                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                     '送り状印刷区分が１なら保持者を印字しない
                 Else
-                    cst.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Char), dts + 1.6 + 10, dte + 4.1 + 7.4, 11, 2.2, 0.3)
+                    cst.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), dts + 1.6 + 10, dte + 4.1 + 7.4, 11, 2.2, 0.3)
                 End If
 
 
                 '枠下列2
 
-                If BlankCheckValue(dr("irai_zip"), TypeS.Char) = "" Then
+                If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                     printText = ""
                 Else
-                    printText = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Char), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Char), 4)
+                    printText = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                 End If
 
 
                 cst.stringLT(printText, dts + 5.1, dte + 3.8, 11, 1.2, 0.3)
                 cst.stringLT(printText, dts + 5.1, dte + 4.1 + 7.4, 11, 1.2, 0.3)
 
-                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                     '送り状印刷区分が１なら保持者を印字しない
                 Else
                     cst.stringLT(printText, dts + 5.1 + 9, dte + 4.1 + 7.4, 11, 1.2, 0.3)
                 End If
 
 
-                printText = BlankCheckValue(dr("irai_add1"), TypeS.Char)
-                If BlankCheckValue(dr("irai_add2"), TypeS.Char) <> "" Then
-                    printText = printText + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Char)
+                printText = BlankCheckValue(dr("irai_add1"), TypeS.Str)
+                If BlankCheckValue(dr("irai_add2"), TypeS.Str) <> "" Then
+                    printText = printText + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                 End If
 
-                If BlankCheckValue(dr("irai_name2"), TypeS.Char).ToString <> "" Then
+                If BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString <> "" Then
 
                     'japanese character collision prevention
                     cst.stringLT(printText, dts + 1.6, dte + 4.1, 11, 5, 0.6)
                     cst.stringLT(printText, dts + 1.6, dte + 4.4 + 7.4, 10, 5, 0.6)
 
-                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         '送り状印刷区分が１なら保持者を印字しない
                     Else
                         cst.stringLT(printText, dts + 1.6 + 10, dte + 4.4 + 7.4, 10, 4, 0.6)
@@ -869,7 +869,7 @@ Public Class Cpt_A5_inkjet_a4
                     cst.stringLT(printText, dts + 1.6, dte + 4.1, 11, 5, 0.9)
                     cst.stringLT(printText, dts + 1.6, dte + 4.4 + 7.4, 10, 5, 0.9)
 
-                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         '送り状印刷区分が１なら保持者を印字しない
                     Else
                         cst.stringLT(printText, dts + 1.6 + 10, dte + 4.4 + 7.4, 10, 4, 0.9)
@@ -877,19 +877,19 @@ Public Class Cpt_A5_inkjet_a4
                 End If
                 '枠下列3
                 '7mmまで
-                printText = BlankCheckValue(dr("irai_name2"), TypeS.Char)
+                printText = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                 cst.stringLT(printText, dts + 1.6, dte + 4.7, 11, 5, 0.3)
                 cst.stringLT(printText, dts + 1.6, dte + 5 + 7.4, 11, 5, 0.3)
 
-                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                     '送り状印刷区分が１なら保持者を印字しない
                 Else
                     cst.stringLT(printText, dts + 1.6 + 10, dte + 5 + 7.4, 11, 4, 0.3)
                 End If
 
-                printText = BlankCheckValue(dr("irai_name"), TypeS.Char) + " "
+                printText = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
 
-                Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Char)
+                Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                     Case "001"
                         printText = printText + "様"
                     Case "002"
@@ -902,11 +902,11 @@ Public Class Cpt_A5_inkjet_a4
                         printText = printText + "様"
                 End Select
 
-                If BlankCheckValue(dr("irai_name2"), TypeS.Char).ToString <> "" Then
+                If BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString <> "" Then
                     cst.stringLT(printText, dts + 1.6, dte + 5, 11, 5, 0.5)
                     cst.stringLT(printText, dts + 1.6, dte + 5.3 + 7.4, 11, 7, 0.3)
 
-                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         '送り状印刷区分が１なら保持者を印字しない
                     Else
                         cst.stringLT(printText, dts + 1.6 + 10, dte + 5.3 + 7.4, 11, 6, 0.3)
@@ -916,7 +916,7 @@ Public Class Cpt_A5_inkjet_a4
                     cst.stringLT(printText, dts + 1.6, dte + 5, 11, 5, 0.5)
                     cst.stringLT(printText, dts + 1.6, dte + 5.2 + 7.4, 11, 7, 0.4)
 
-                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         '送り状印刷区分が１なら保持者を印字しない
                     Else
                         cst.stringLT(printText, dts + 1.6 + 10, dte + 5.25 + 7.4, 11, 6, 0.4)
@@ -932,11 +932,11 @@ Public Class Cpt_A5_inkjet_a4
             If dr("print_flg1").ToString = "1" Then
                 ' A quantity of 0 drops the × part: a product with quantity 3 prints as "name ×
                 ' 3", with 0 just "name".
-                printText = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Char) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Numeric) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.Numeric).ToString), TypeS.Char)
+                printText = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                 cst.stringLT(printText, dts + 1.6, dte + 5.5, 10, 4, 0.45)
 
                 cst.stringLT(printText, dts + 1.6, dte + 5.6 + 7.4, 8, 7, 0.2)
-                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                     '送り状印刷区分が１なら保持者を印字しない
                 Else
                     cst.stringLT(printText, dts + 1.6 + 10, dte + 5.6 + 7.4, 8, 6, 0.2)
@@ -947,11 +947,11 @@ Public Class Cpt_A5_inkjet_a4
 
             printText = ""
             If dr("print_flg2").ToString = "1" Then
-                printText = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Char) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Numeric) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.Numeric).ToString), TypeS.Char)
+                printText = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                 cst.stringLT(printText, dts + 1.6, dte + 5.9, 10, 4, 0.45)
 
                 cst.stringLT(printText, dts + 1.6, dte + 5.8 + 7.4, 8, 7, 0.2)
-                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                     '送り状印刷区分が１なら保持者を印字しない
                 Else
                     cst.stringLT(printText, dts + 1.6 + 10, dte + 5.8 + 7.4, 8, 6, 0.2)
@@ -961,11 +961,11 @@ Public Class Cpt_A5_inkjet_a4
 
             printText = ""
             If dr("print_flg3").ToString = "1" Then
-                printText = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Char) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Numeric) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.Numeric).ToString), TypeS.Char)
+                printText = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                 cst.stringLT(printText, dts + 1.6, dte + 6.3, 10, 4, 0.45)
 
                 cst.stringLT(printText, dts + 1.6, dte + 6.0 + 7.4, 8, 7, 0.2)
-                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                     '送り状印刷区分が１なら保持者を印字しない
                 Else
                     cst.stringLT(printText, dts + 1.6 + 10, dte + 6.0 + 7.4, 8, 6, 0.2)
@@ -977,22 +977,22 @@ Public Class Cpt_A5_inkjet_a4
 
             If dr("tekiyo_print_kbn").ToString = "1" Then
                 '26mmまで
-                printText = BlankCheckValue(dr("tekiyo"), TypeS.Char)
+                printText = BlankCheckValue(dr("tekiyo"), TypeS.Str)
                 cst.stringLT(printText, dts + 1.6, dte + 6.7, 10, 2.6, 0.6)
             End If
 
             printText = ""
             If dr("nosi_print_kbn").ToString = "1" Then
                 '26mmまで
-                printText = BlankCheckValue(dr("nosi"), TypeS.Char)
+                printText = BlankCheckValue(dr("nosi"), TypeS.Str)
                 cst.stringLT(printText, dts + 1.6, dte + 7.2, 10, 2.6, 0.6)
             End If
 
-            eigyousyoText = BlankCheckValue(dr("toiawase"), TypeS.Char)
+            eigyousyoText = BlankCheckValue(dr("toiawase"), TypeS.Str)
             If eigyousyoText <> "" Then
                 cst.stringLT(eigyousyoText.Substring(0, 4) & "-" & eigyousyoText.Substring(4, 4) & "-" & eigyousyoText.Substring(8, 4), dts + 7.65, dte + 1.25, 10, 2.3, 0.5)
                 cst.stringLT(eigyousyoText.Substring(0, 4) & "-" & eigyousyoText.Substring(4, 4) & "-" & eigyousyoText.Substring(8, 4), dts + 8.05, dte + 1.35 + 7.9, 8, 2.3, 0.5)
-                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                     '送り状印刷区分が１なら保持者を印字しない
                 Else
                     cst.stringLT(eigyousyoText.Substring(0, 4) & "-" & eigyousyoText.Substring(4, 4) & "-" & eigyousyoText.Substring(8, 4), dts + 9.05 + 9, dte + 1.35 + 7.9, 8, 2.3, 0.5)
@@ -1011,20 +1011,20 @@ Public Class Cpt_A5_inkjet_a4
             End If
             If dr("ukedt_print_kbn").ToString = "1" Then
                 '4mmまで
-                cst.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Char).ToString.PadLeft(4, " ").Substring(2, 2) + "年", dts + 8.4, dte + 1.65, 8, 0.4, 0.3)
-                cst.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Char).ToString.PadLeft(2, " ") + "月", dts + 9.1, dte + 1.65, 8, 0.4, 0.3)
-                cst.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Char).ToString.PadLeft(2, " ") + "日", dts + 9.8, dte + 1.65, 8, 0.4, 0.3)
-                cst.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Char).ToString.PadLeft(4, " ").Substring(2, 2) + "年", dts + 8.2, dte + 1.75 + 7.9, 8, 0.4, 0.3)
-                cst.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Char).ToString.PadLeft(2, " ") + "月", dts + 8.9, dte + 1.75 + 7.9, 8, 0.4, 0.3)
-                cst.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Char).ToString.PadLeft(2, " ") + "日", dts + 9.6, dte + 1.75 + 7.9, 8, 0.4, 0.3)
+                cst.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " ").Substring(2, 2) + "年", dts + 8.4, dte + 1.65, 8, 0.4, 0.3)
+                cst.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " ") + "月", dts + 9.1, dte + 1.65, 8, 0.4, 0.3)
+                cst.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " ") + "日", dts + 9.8, dte + 1.65, 8, 0.4, 0.3)
+                cst.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " ").Substring(2, 2) + "年", dts + 8.2, dte + 1.75 + 7.9, 8, 0.4, 0.3)
+                cst.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " ") + "月", dts + 8.9, dte + 1.75 + 7.9, 8, 0.4, 0.3)
+                cst.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " ") + "日", dts + 9.6, dte + 1.75 + 7.9, 8, 0.4, 0.3)
 
 
-                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                     '送り状印刷区分が１なら保持者を印字しない
                 Else
-                    cst.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Char).ToString.PadLeft(4, " ").Substring(2, 2) + "年", dts + 9.1 + 9, dte + 1.8 + 7.9, 8, 0.4, 0.3)
-                    cst.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Char).ToString.PadLeft(2, " ") + "月", dts + 9.8 + 9, dte + 1.8 + 7.9, 8, 0.4, 0.3)
-                    cst.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Char).ToString.PadLeft(2, " ") + "日", dts + 10.3 + 9, dte + 1.8 + 7.9, 8, 0.4, 0.3)
+                    cst.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " ").Substring(2, 2) + "年", dts + 9.1 + 9, dte + 1.8 + 7.9, 8, 0.4, 0.3)
+                    cst.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " ") + "月", dts + 9.8 + 9, dte + 1.8 + 7.9, 8, 0.4, 0.3)
+                    cst.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " ") + "日", dts + 10.3 + 9, dte + 1.8 + 7.9, 8, 0.4, 0.3)
                 End If
 
             End If
@@ -1044,7 +1044,7 @@ Public Class Cpt_A5_inkjet_a4
                     cst.stringLT(dtdt1.Day.ToString("00"), dts + 9.2, dte + 3.3 + 7.9, 11, 0.5, 0.5)
                     cst.stringLT("日", dts + 9.6, dte + 3.3 + 7.9, 11, 0.5, 0.5)
 
-                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         '送り状印刷区分が１なら保持者を印字しない
                     Else
                         cst.stringLT(dtdt1.Month.ToString("00"), dts + 9.7 + 9, dte + 2.9 + 7.9, 11, 0.5, 0.5)
@@ -1068,7 +1068,7 @@ Public Class Cpt_A5_inkjet_a4
 
                         e.Graphics.DrawImage(My.Resources.AM_IJ01, CType((dts * 10) + 89 + leftmargin, Single), CType((dte * 10) + 117 + topmargin, Single), 15, 9)
 
-                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                             '送り状印刷区分が１なら保持者を印字しない
                         Else
                             e.Graphics.DrawImage(My.Resources.AM_IJ01, CType((dts * 10) + 187 + leftmargin, Single), CType((dte * 10) + 117 + topmargin, Single), 15, 9)
@@ -1085,7 +1085,7 @@ Public Class Cpt_A5_inkjet_a4
 
                                 e.Graphics.DrawImage(My.Resources._1416_IJ01, CType((dts * 10) + 89 + leftmargin, Single), CType((dte * 10) + 117 + topmargin, Single), 15, 9)
 
-                                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                                     '送り状印刷区分が１なら保持者を印字しない
                                 Else
                                     e.Graphics.DrawImage(My.Resources._1416_IJ01, CType((dts * 10) + 187 + leftmargin, Single), CType((dte * 10) + 117 + topmargin, Single), 15, 9)
@@ -1099,7 +1099,7 @@ Public Class Cpt_A5_inkjet_a4
 
                                     e.Graphics.DrawImage(My.Resources._1618_IJ01, CType((dts * 10) + 89 + leftmargin, Single), CType((dte * 10) + 117 + topmargin, Single), 15, 9)
 
-                                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                                         '送り状印刷区分が１なら保持者を印字しない
                                     Else
                                         e.Graphics.DrawImage(My.Resources._1618_IJ01, CType((dts * 10) + 187 + leftmargin, Single), CType((dte * 10) + 117 + topmargin, Single), 15, 9)
@@ -1112,7 +1112,7 @@ Public Class Cpt_A5_inkjet_a4
 
 
                                         e.Graphics.DrawImage(My.Resources._1820_IJ01, CType((dts * 10) + 89 + leftmargin, Single), CType((dte * 10) + 117 + topmargin, Single), 15, 9)
-                                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                                             '送り状印刷区分が１なら保持者を印字しない
                                         Else
                                             e.Graphics.DrawImage(My.Resources._1820_IJ01, CType((dts * 10) + 187 + leftmargin, Single), CType((dte * 10) + 117 + topmargin, Single), 15, 9)
@@ -1125,7 +1125,7 @@ Public Class Cpt_A5_inkjet_a4
 
                                             e.Graphics.DrawImage(My.Resources._2021_IJ01, CType((dts * 10) + 89 + leftmargin, Single), CType((dte * 10) + 117 + topmargin, Single), 15, 9)
 
-                                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                                                 '送り状印刷区分が１なら保持者を印字しない
                                             Else
                                                 e.Graphics.DrawImage(My.Resources._2021_IJ01, CType((dts * 10) + 187 + leftmargin, Single), CType((dte * 10) + 117 + topmargin, Single), 15, 9)
@@ -1150,7 +1150,7 @@ Public Class Cpt_A5_inkjet_a4
                     e.Graphics.DrawImage(My.Resources.reizo_small, CType((dts * 10) + 73 + leftmargin, Single), CType((dte * 10) + 117 + topmargin, Single), 15, 9)
 
 
-                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         '送り状印刷区分が１なら保持者を印字しない
                     Else
                         e.Graphics.DrawImage(My.Resources.reizo_small, CType((dts * 10) + 171 + leftmargin, Single), CType((dte * 10) + 117 + topmargin, Single), 15, 9)
@@ -1158,7 +1158,7 @@ Public Class Cpt_A5_inkjet_a4
                 Case "2"
                     e.Graphics.DrawImage(My.Resources.reito_small, CType((dts * 10) + 73 + leftmargin, Single), CType((dte * 10) + 117 + topmargin, Single), 15, 9)
 
-                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         '送り状印刷区分が１なら保持者を印字しない
                     Else
                         e.Graphics.DrawImage(My.Resources.reito_small, CType((dts * 10) + 171 + leftmargin, Single), CType((dte * 10) + 117 + topmargin, Single), 15, 9)
@@ -1190,12 +1190,12 @@ Public Class Cpt_A5_inkjet_a4
                 cst.stringLT(dr("hakosize"), dts + 9.5, dte + 12.8, 12, 1, 0.8)
             End If
             printText = ""
-            printText = BlankCheckValue(dr("lcd"), TypeS.Char)
+            printText = BlankCheckValue(dr("lcd"), TypeS.Str)
             cst.stringLT(printText, dts + 2.2, dte + 8.55, 7, 1, 0.3) '下列1
             cst.stringLT(printText, dts + 9.3, dte + 8.43 + 5.2, 7, 1, 0.3) '下列3
 
             cst.stringLT("0120-01-9625", dts + 5.4, dte + 8.45 + 5.2, 8, 2.2, 0.4)
-            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                 '送り状印刷区分が１なら保持者を印字しない
             Else
                 cst.stringLT(printText, dts + 9.5 + 9.8, dte + 8.45 + 5.2, 8, 1, 0.3) '下列2
@@ -1206,27 +1206,27 @@ Public Class Cpt_A5_inkjet_a4
             Dim dtdt As Date = DateTime.Today.AddDays(29)
             cst.stringLT(dtdt.Year.ToString.Substring(2, 2) & "年" & dtdt.Month.ToString("00") & "月" & dtdt.Day.ToString("00") & "日迄", dts + 2.8, dte + 8.2, 7, 2.2, 0.4)
 
-            cst.stringLC("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Char), dts + 11.6, dte + 0.1, 9.5, 6.5, 0.5)
+            cst.stringLC("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str), dts + 11.6, dte + 0.1, 9.5, 6.5, 0.5)
 
             printText = ""
-            If BlankCheckValue(dr("todoke_zip"), TypeS.Char) = "" Then
+            If BlankCheckValue(dr("todoke_zip"), TypeS.Str) = "" Then
                 printText = ""
             Else
-                printText = "〒" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Char), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Char), 4)
+                printText = "〒" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 4)
             End If
             cst.stringLC(printText, dts + 14.8, dte + 0.1, 9.5, 6.5, 0.5)
 
             printText = ""
-            printText = BlankCheckValue(dr("todoke_add1"), TypeS.Char) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.Char)
+            printText = BlankCheckValue(dr("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.Str)
             cst.stringLT(printText, dts + 11.6, dte + 0.6, 12, 5, 1.1)
 
             printText = ""
-            printText = BlankCheckValue(dr("todoke_name2"), TypeS.Char)
+            printText = BlankCheckValue(dr("todoke_name2"), TypeS.Str)
             cst.stringLT(printText, dts + 11.6, dte + 1.7, 11, 6.5, 0.5)
 
             printText = ""
-            printText = BlankCheckValue(dr("todoke_name"), TypeS.Char) + " "
-            Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Char)
+            printText = BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
+            Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     printText = printText + "様"
                 Case "002"
@@ -1247,27 +1247,27 @@ Public Class Cpt_A5_inkjet_a4
                 Dim strTMP As String = dr("irai_print_kbn").ToString
                 Select Case strTMP
                     Case "1"
-                        cst.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Char), dts + 11.6, dte + 2.7, 12, 2.2, 0.3)
-                        If BlankCheckValue(dr("irai_zip"), TypeS.Char) = "" Then
+                        cst.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), dts + 11.6, dte + 2.7, 12, 2.2, 0.3)
+                        If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                             printText = ""
                         Else
-                            printText = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Char), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Char), 4)
+                            printText = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                         End If
                         cst.stringLT(printText, dts + 14.4, dte + 2.7, 12, 1.2, 0.3)
-                        printText = BlankCheckValue(dr("irai_add1"), TypeS.Char)
-                        If BlankCheckValue(dr("irai_add2"), TypeS.Char).ToString <> "" Then
-                            printText = printText + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Char)
+                        printText = BlankCheckValue(dr("irai_add1"), TypeS.Str)
+                        If BlankCheckValue(dr("irai_add2"), TypeS.Str).ToString <> "" Then
+                            printText = printText + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                         End If
-                        If BlankCheckValue(dr("irai_name2"), TypeS.Char).ToString <> "" Then
+                        If BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString <> "" Then
                             cst.stringLT(printText, dts + 11.6, dte + 3.0, 10, 6, 0.7)
                         Else
                             cst.stringLT(printText, dts + 11.6, dte + 3.0, 10, 6, 1.1)
                         End If
-                        printText = BlankCheckValue(dr("irai_name2"), TypeS.Char)
+                        printText = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                         cst.stringLT(printText, dts + 11.6, dte + 3.7, 11, 6, 0.4)
 
-                        printText = BlankCheckValue(dr("irai_name"), TypeS.Char) + " "
-                        Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Char)
+                        printText = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 printText = printText + "様"
                             Case "002"
@@ -1283,52 +1283,52 @@ Public Class Cpt_A5_inkjet_a4
 
                     Case "2"
                         '0.4mmまで
-                        cst.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Char), dts + 11.6, dte + 2.7, 12, 2.2, 0.3)
+                        cst.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str), dts + 11.6, dte + 2.7, 12, 2.2, 0.3)
 
-                        If BlankCheckValue(dr("company_zip"), TypeS.Char) = "" Then
+                        If BlankCheckValue(dr("company_zip"), TypeS.Str) = "" Then
                             printText = ""
                         Else
-                            printText = "〒" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Char), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Char), 4)
+                            printText = "〒" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 4)
                         End If
                         cst.stringLT(printText, dts + 14.4, dte + 2.7, 12, 1.2, 0.3)
-                        printText = BlankCheckValue(dr("company_add1"), TypeS.Char)
-                        If BlankCheckValue(dr("company_add2"), TypeS.Char).ToString <> "" Then
-                            printText = printText + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Char)
+                        printText = BlankCheckValue(dr("company_add1"), TypeS.Str)
+                        If BlankCheckValue(dr("company_add2"), TypeS.Str).ToString <> "" Then
+                            printText = printText + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Str)
                         End If
-                        If BlankCheckValue(dr("company_name"), TypeS.Char).ToString <> "" Then
+                        If BlankCheckValue(dr("company_name"), TypeS.Str).ToString <> "" Then
                             cst.stringLT(printText, dts + 11.6, dte + 3.0, 10, 6, 0.7)
                         Else
                             cst.stringLT(printText, dts + 11.6, dte + 3.0, 10, 6, 1.1)
                         End If
-                        printText = BlankCheckValue(dr("company_name"), TypeS.Char)
+                        printText = BlankCheckValue(dr("company_name"), TypeS.Str)
                         cst.stringLT(printText, dts + 11.6, dte + 3.7, 11, 6, 0.4)
 
-                        printText = BlankCheckValue(dr("daihyo_name"), TypeS.Char) + " "
+                        printText = BlankCheckValue(dr("daihyo_name"), TypeS.Str) + " "
                         cst.stringLT(printText, dts + 11.6, dte + 4.1, 11, 6, 0.4)
                 End Select
             Else
-                cst.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Char), dts + 11.6, dte + 2.7, 12, 2.2, 0.3)
-                If BlankCheckValue(dr("irai_zip"), TypeS.Char) = "" Then
+                cst.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), dts + 11.6, dte + 2.7, 12, 2.2, 0.3)
+                If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                     printText = ""
                 Else
-                    printText = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Char), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Char), 4)
+                    printText = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                 End If
                 cst.stringLT(printText, dts + 14.4, dte + 2.7, 12, 1.2, 0.3)
-                printText = BlankCheckValue(dr("irai_add1"), TypeS.Char)
-                If BlankCheckValue(dr("irai_add2"), TypeS.Char).ToString <> "" Then
-                    printText = printText + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Char)
+                printText = BlankCheckValue(dr("irai_add1"), TypeS.Str)
+                If BlankCheckValue(dr("irai_add2"), TypeS.Str).ToString <> "" Then
+                    printText = printText + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                 End If
-                If BlankCheckValue(dr("irai_name2"), TypeS.Char).ToString <> "" Then
+                If BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString <> "" Then
                     cst.stringLT(printText, dts + 11.6, dte + 3.0, 10, 6, 0.7)
                 Else
                     cst.stringLT(printText, dts + 11.6, dte + 3.0, 10, 6, 1.1)
                 End If
 
-                printText = BlankCheckValue(dr("irai_name2"), TypeS.Char)
+                printText = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                 cst.stringLT(printText, dts + 11.6, dte + 3.7, 11, 6, 0.4)
 
-                printText = BlankCheckValue(dr("irai_name"), TypeS.Char) + " "
-                Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Char)
+                printText = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                     Case "001"
                         printText = printText + "様"
                     Case "002"
@@ -1345,19 +1345,19 @@ Public Class Cpt_A5_inkjet_a4
 
             printText = ""
             If dr("print_flg1").ToString = "1" Then
-                printText = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Char) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Numeric) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.Numeric).ToString), TypeS.Char)
+                printText = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                 cst.stringLT(printText, dts + 11.6, dte + 4.4, 8, 5.6, 0.3)
             End If
 
             printText = ""
             If dr("print_flg2").ToString = "1" Then
-                printText = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Char) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Numeric) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.Numeric).ToString), TypeS.Char)
+                printText = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                 cst.stringLT(printText, dts + 11.6, dte + 4.7, 8, 5.6, 0.3)
             End If
 
             printText = ""
             If dr("print_flg3").ToString = "1" Then
-                printText = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Char) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Numeric) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.Numeric).ToString), TypeS.Char)
+                printText = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                 cst.stringLT(printText, dts + 11.6, dte + 5.0, 8, 5.6, 0.3)
             End If
 
@@ -1370,10 +1370,10 @@ Public Class Cpt_A5_inkjet_a4
             ' line starts with a space.
             printText = ""
             If dr("tekiyo_print_kbn").ToString = "1" Then
-                printText = BlankCheckValue(dr("tekiyo"), TypeS.Char)
+                printText = BlankCheckValue(dr("tekiyo"), TypeS.Str)
             End If
             If dr("nosi_print_kbn").ToString = "1" Then
-                printText = printText + " " + BlankCheckValue(dr("nosi"), TypeS.Char)
+                printText = printText + " " + BlankCheckValue(dr("nosi"), TypeS.Str)
             End If
             cst.stringLT(printText, dts + 11.6, dte + 5.3, 8, 5.6, 0.3)
 
@@ -1396,9 +1396,9 @@ Public Class Cpt_A5_inkjet_a4
 
             If dr("ukedt_print_kbn").ToString = "1" Then
                 '4mmまで
-                cst.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Char).ToString.PadLeft(4, " ").Substring(2, 2) + "年", dts + 18.4, dte + 0.6, 8, 0.4, 0.3)
-                cst.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Char).ToString.PadLeft(2, " ") + "月", dts + 19, dte + 0.6, 8, 0.4, 0.3)
-                cst.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Char).ToString.PadLeft(2, " ") + "日", dts + 19.55, dte + 0.6, 8, 0.4, 0.3)
+                cst.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " ").Substring(2, 2) + "年", dts + 18.4, dte + 0.6, 8, 0.4, 0.3)
+                cst.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " ") + "月", dts + 19, dte + 0.6, 8, 0.4, 0.3)
+                cst.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " ") + "日", dts + 19.55, dte + 0.6, 8, 0.4, 0.3)
             End If
 
             If dr("haitatu_print_kbn").ToString = "1" Then
@@ -1460,12 +1460,12 @@ Public Class Cpt_A5_inkjet_a4
 
             Select Case dr("cool_kbn").ToString
                 Case "1"
-                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         '送り状印刷区分が１なら保持者を印字しない
                     Else
                     End If
                 Case "2"
-                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Char).ToString = "1" Or kakunin = "on" Then
+                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         '送り状印刷区分が１なら保持者を印字しない
                     Else
                     End If
@@ -1476,7 +1476,7 @@ Public Class Cpt_A5_inkjet_a4
 
             printText = ""
 
-            printText = BlankCheckValue(dr("lcd"), TypeS.Char)
+            printText = BlankCheckValue(dr("lcd"), TypeS.Str)
 
             cst.stringLT(printText, dts + 19.35, dte + 3.85, 7, 1, 0.3) '下列1
 

@@ -238,18 +238,18 @@ Public Class Cpt_A5_inkjet_collect_a4
                         ' Only rows with prtno "240" are kept. Each array holds prtno, x, y, x1,
                         ' y1, wid, heig, syurui, moji and mojisize in that order, and the drawing
                         ' code indexes it by position.
-                        If Cmn.cmnModule.BlankCheckValue(row.Item("prtno"), Cmn.cmnModule.TypeS.String).ToString = "240" Then
+                        If Cmn.cmnModule.BlankCheckValue(row.Item("prtno"), Cmn.cmnModule.TypeS.Str).ToString = "240" Then
                             Dim column() As String = {}
-                            column = {Cmn.cmnModule.BlankCheckValue(row.Item("prtno"), Cmn.cmnModule.TypeS.String).ToString,
-                                Cmn.cmnModule.BlankCheckValue(row.Item("x"), Cmn.cmnModule.TypeS.String).ToString,
-                                Cmn.cmnModule.BlankCheckValue(row.Item("y"), Cmn.cmnModule.TypeS.String).ToString,
-                                Cmn.cmnModule.BlankCheckValue(row.Item("x1"), Cmn.cmnModule.TypeS.String).ToString,
-                                Cmn.cmnModule.BlankCheckValue(row.Item("y1"), Cmn.cmnModule.TypeS.String).ToString,
-                                Cmn.cmnModule.BlankCheckValue(row.Item("wid"), Cmn.cmnModule.TypeS.String).ToString,
-                                Cmn.cmnModule.BlankCheckValue(row.Item("heig"), Cmn.cmnModule.TypeS.String).ToString,
-                                Cmn.cmnModule.BlankCheckValue(row.Item("syurui"), Cmn.cmnModule.TypeS.String).ToString,
-                                Cmn.cmnModule.BlankCheckValue(row.Item("moji"), Cmn.cmnModule.TypeS.String).ToString,
-                                Cmn.cmnModule.BlankCheckValue(row.Item("mojisize"), Cmn.cmnModule.TypeS.String).ToString}
+                            column = {Cmn.cmnModule.BlankCheckValue(row.Item("prtno"), Cmn.cmnModule.TypeS.Str).ToString,
+                                Cmn.cmnModule.BlankCheckValue(row.Item("x"), Cmn.cmnModule.TypeS.Str).ToString,
+                                Cmn.cmnModule.BlankCheckValue(row.Item("y"), Cmn.cmnModule.TypeS.Str).ToString,
+                                Cmn.cmnModule.BlankCheckValue(row.Item("x1"), Cmn.cmnModule.TypeS.Str).ToString,
+                                Cmn.cmnModule.BlankCheckValue(row.Item("y1"), Cmn.cmnModule.TypeS.Str).ToString,
+                                Cmn.cmnModule.BlankCheckValue(row.Item("wid"), Cmn.cmnModule.TypeS.Str).ToString,
+                                Cmn.cmnModule.BlankCheckValue(row.Item("heig"), Cmn.cmnModule.TypeS.Str).ToString,
+                                Cmn.cmnModule.BlankCheckValue(row.Item("syurui"), Cmn.cmnModule.TypeS.Str).ToString,
+                                Cmn.cmnModule.BlankCheckValue(row.Item("moji"), Cmn.cmnModule.TypeS.Str).ToString,
+                                Cmn.cmnModule.BlankCheckValue(row.Item("mojisize"), Cmn.cmnModule.TypeS.Str).ToString}
                             fixprintdata.Add(column)
                         End If
                     Next
@@ -266,18 +266,18 @@ Public Class Cpt_A5_inkjet_collect_a4
                     xdt.ReadXml(My.Application.Info.DirectoryPath & "\fixb2print.xml")
                     If xdt.Tables.Count > 0 Then
                         For Each row As DataRow In xdt.Tables(0).Rows
-                            If Cmn.cmnModule.BlankCheckValue(row.Item("prtno"), Cmn.cmnModule.TypeS.String).ToString = "240" Then
+                            If Cmn.cmnModule.BlankCheckValue(row.Item("prtno"), Cmn.cmnModule.TypeS.Str).ToString = "240" Then
                                 Dim column() As String = {}
-                                column = {Cmn.cmnModule.BlankCheckValue(row.Item("prtno"), Cmn.cmnModule.TypeS.String).ToString,
-                                Cmn.cmnModule.BlankCheckValue(row.Item("x"), Cmn.cmnModule.TypeS.String).ToString,
-                                Cmn.cmnModule.BlankCheckValue(row.Item("y"), Cmn.cmnModule.TypeS.String).ToString,
-                                Cmn.cmnModule.BlankCheckValue(row.Item("x1"), Cmn.cmnModule.TypeS.String).ToString,
-                                Cmn.cmnModule.BlankCheckValue(row.Item("y1"), Cmn.cmnModule.TypeS.String).ToString,
-                                Cmn.cmnModule.BlankCheckValue(row.Item("wid"), Cmn.cmnModule.TypeS.String).ToString,
-                                Cmn.cmnModule.BlankCheckValue(row.Item("heig"), Cmn.cmnModule.TypeS.String).ToString,
-                                Cmn.cmnModule.BlankCheckValue(row.Item("syurui"), Cmn.cmnModule.TypeS.String).ToString,
-                                Cmn.cmnModule.BlankCheckValue(row.Item("moji"), Cmn.cmnModule.TypeS.String).ToString,
-                                Cmn.cmnModule.BlankCheckValue(row.Item("mojisize"), Cmn.cmnModule.TypeS.String).ToString}
+                                column = {Cmn.cmnModule.BlankCheckValue(row.Item("prtno"), Cmn.cmnModule.TypeS.Str).ToString,
+                                Cmn.cmnModule.BlankCheckValue(row.Item("x"), Cmn.cmnModule.TypeS.Str).ToString,
+                                Cmn.cmnModule.BlankCheckValue(row.Item("y"), Cmn.cmnModule.TypeS.Str).ToString,
+                                Cmn.cmnModule.BlankCheckValue(row.Item("x1"), Cmn.cmnModule.TypeS.Str).ToString,
+                                Cmn.cmnModule.BlankCheckValue(row.Item("y1"), Cmn.cmnModule.TypeS.Str).ToString,
+                                Cmn.cmnModule.BlankCheckValue(row.Item("wid"), Cmn.cmnModule.TypeS.Str).ToString,
+                                Cmn.cmnModule.BlankCheckValue(row.Item("heig"), Cmn.cmnModule.TypeS.Str).ToString,
+                                Cmn.cmnModule.BlankCheckValue(row.Item("syurui"), Cmn.cmnModule.TypeS.Str).ToString,
+                                Cmn.cmnModule.BlankCheckValue(row.Item("moji"), Cmn.cmnModule.TypeS.Str).ToString,
+                                Cmn.cmnModule.BlankCheckValue(row.Item("mojisize"), Cmn.cmnModule.TypeS.Str).ToString}
                                 fixprintdata.Add(column)
                             End If
                         Next
@@ -391,7 +391,7 @@ Public Class Cpt_A5_inkjet_collect_a4
 
                     '振分表示-ラベル
                     Dim siwake_cd As String
-                    If cmn.cmnModule.BlankCheckValue(dr.Item("siwake_cd").ToString, cmn.cmnModule.TypeS.String) = "" Then
+                    If cmn.cmnModule.BlankCheckValue(dr.Item("siwake_cd").ToString, cmn.cmnModule.TypeS.Str) = "" Then
                         siwake_cd = ""
                     Else
                         ' A non-blank siwake_cd needs at least 7 characters. Characters 2 to 7 are
@@ -438,39 +438,39 @@ Public Class Cpt_A5_inkjet_collect_a4
                     Dim tel As String = ""
                     ' The same field is drawn at three places on the left part, in sizes fitted to
                     ' the frame.
-                    .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_tel"), cmn.cmnModule.TypeS.String), posX2 + 1.6, posY2 + 1.15, 9.5, 3.5, 0.5)
-                    .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_tel"), cmn.cmnModule.TypeS.String), posX2 + 1.6, posY2 + 1.5 + 7.9, 9.5, 3.5, 0.5)
-                    .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_tel"), cmn.cmnModule.TypeS.String), posX2 + 1.7 + 10, posY2 + 1.7 + 7.9, 9.5, 3.5, 0.3)
+                    .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_tel"), cmn.cmnModule.TypeS.Str), posX2 + 1.6, posY2 + 1.15, 9.5, 3.5, 0.5)
+                    .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_tel"), cmn.cmnModule.TypeS.Str), posX2 + 1.6, posY2 + 1.5 + 7.9, 9.5, 3.5, 0.5)
+                    .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_tel"), cmn.cmnModule.TypeS.Str), posX2 + 1.7 + 10, posY2 + 1.7 + 7.9, 9.5, 3.5, 0.3)
 
                     '届け先郵便番号
-                    If cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.String) = "" Then
+                    If cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                         tel = ""
                     Else
                         ' Mid is used so short or odd zip values do not throw. "9999999" ->
                         ' "〒999-9999", and a 2-character zip gives just "〒12-".
-                        tel = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.String), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.String), 4)
+                        tel = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.Str), 4)
                     End If
                     .stringLT(tel, posX2 + 4.8, posY2 + 1.15, 9.5, 2, 0.5)
                     .stringLT(tel, posX2 + 4.6, posY2 + 1.5 + 7.9, 9.5, 2, 0.3)
                     .stringLT(tel, posX2 + 4.7 + 10, posY2 + 1.7 + 7.9, 9.5, 2, 0.3)
 
                     '届け先住所
-                    tel = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_add1"), cmn.cmnModule.TypeS.String) + vbNewLine + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_add2"), cmn.cmnModule.TypeS.String)
+                    tel = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_add1"), cmn.cmnModule.TypeS.Str) + vbNewLine + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_add2"), cmn.cmnModule.TypeS.Str)
                     .stringLT(tel, posX2 + 1.6, posY2 + 1.6, 12, 5.2, 1)
                     .stringLT(tel, posX2 + 1.6, posY2 + 1.9 + 7.9, 12, 5.5, 0.8)
-                    .stringLT(tel + vbNewLine + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_name2"), cmn.cmnModule.TypeS.String), posX2 + 1.7 + 10, posY2 + 1.9 + 7.95, 12, 4.5, 1.2)
+                    .stringLT(tel + vbNewLine + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_name2"), cmn.cmnModule.TypeS.Str), posX2 + 1.7 + 10, posY2 + 1.9 + 7.95, 12, 4.5, 1.2)
 
                     '届け先会社名
-                    tel = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_name2"), cmn.cmnModule.TypeS.String)
+                    tel = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_name2"), cmn.cmnModule.TypeS.Str)
                     .stringLT(tel, posX2 + 1.6, posY2 + 2.6, 12, 5.2, 0.5)
                     .stringLT(tel, posX2 + 1.6, posY2 + 2.7 + 7.9, 12, 5.5, 0.4)
 
                     '届け先名
-                    tel = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_name"), cmn.cmnModule.TypeS.String) + " "
+                    tel = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_name"), cmn.cmnModule.TypeS.Str) + " "
                     ' Honorific from the keisyo code: "001" 様, "002" 御中, "003" 先生. Any other
                     ' value, including blank, falls back to 様. The same mapping is repeated for
                     ' every name below.
-                    Select Case cmn.cmnModule.BlankCheckValue(dr.Item("todoke_keisyo"), cmn.cmnModule.TypeS.String)
+                    Select Case cmn.cmnModule.BlankCheckValue(dr.Item("todoke_keisyo"), cmn.cmnModule.TypeS.Str)
                         Case "001"
                             tel = tel & "様"
                         Case "002"
@@ -499,35 +499,35 @@ Public Class Cpt_A5_inkjet_collect_a4
                         Dim irai_print_kbn As String = dr.Item("irai_print_kbn").ToString
                         Select Case irai_print_kbn
                             Case "1"
-                                .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.String), posX2 + 1.6, posY2 + 3.8, 10, 2.2, 0.3)
-                                .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.String), posX2 + 1.6, posY2 + 4.1 + 7.4, 10, 2.2, 0.3)
-                                .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.String), posX2 + 1.7 + 10, posY2 + 4.1 + 7.4, 10, 2.2, 0.3)
+                                .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.Str), posX2 + 1.6, posY2 + 3.8, 10, 2.2, 0.3)
+                                .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.Str), posX2 + 1.6, posY2 + 4.1 + 7.4, 10, 2.2, 0.3)
+                                .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.Str), posX2 + 1.7 + 10, posY2 + 4.1 + 7.4, 10, 2.2, 0.3)
 
                                 '依頼先郵便番号
-                                If cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.String) = "" Then
+                                If cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                                     tel = ""
                                 Else
-                                    tel = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.String), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.String), 4)
+                                    tel = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
                                 End If
                                 .stringLT(tel, posX2 + 4.6, posY2 + 3.8, 10, 1.2, 0.3)
                                 .stringLT(tel, posX2 + 5.1, posY2 + 4.1 + 7.4, 10, 1.2, 0.3)
                                 .stringLT(tel, posX2 + 5.1 + 9, posY2 + 4.1 + 7.4, 10, 1.2, 0.3)
 
                                 '依頼主住所
-                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_add1"), cmn.cmnModule.TypeS.String) + vbNewLine + cmn.cmnModule.BlankCheckValue(dr.Item("irai_add2"), cmn.cmnModule.TypeS.String)
+                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_add1"), cmn.cmnModule.TypeS.Str) + vbNewLine + cmn.cmnModule.BlankCheckValue(dr.Item("irai_add2"), cmn.cmnModule.TypeS.Str)
                                 .stringLT(tel, posX2 + 1.6, posY2 + 4.1, 10, 4.2, 0.6)
                                 .stringLT(tel, posX2 + 1.6, posY2 + 4.4 + 7.4, 10, 5, 0.6)
                                 .stringLT(tel, posX2 + 1.7 + 10, posY2 + 4.4 + 7.4, 10, 4, 0.6)
 
                                 '依頼主会社名
-                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name2"), cmn.cmnModule.TypeS.String)
+                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name2"), cmn.cmnModule.TypeS.Str)
                                 .stringLT(tel, posX2 + 1.6, posY2 + 4.7, 10, 4.2, 0.3)
                                 .stringLT(tel, posX2 + 1.6, posY2 + 5.0 + 7.4, 10, 5, 0.3)
                                 .stringLT(tel, posX2 + 1.7 + 10, posY2 + 5.0 + 7.4, 10, 4, 0.3)
 
                                 '依頼主名
-                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name"), cmn.cmnModule.TypeS.String) + " "
-                                Select Case cmn.cmnModule.BlankCheckValue(dr.Item("irai_keisyo"), cmn.cmnModule.TypeS.String)
+                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name"), cmn.cmnModule.TypeS.Str) + " "
+                                Select Case cmn.cmnModule.BlankCheckValue(dr.Item("irai_keisyo"), cmn.cmnModule.TypeS.Str)
                                     Case "001"
                                         tel = tel & "様"
                                     Case "002"
@@ -541,34 +541,34 @@ Public Class Cpt_A5_inkjet_collect_a4
                                 .stringLT(tel, posX2 + 1.6, posY2 + 5.3 + 7.4, 10, 7, 0.3)
                                 .stringLT(tel, posX2 + 1.7 + 10, posY2 + 5.3 + 7.4, 10, 5, 0.3)
                             Case "2"
-                                .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("company_tel"), cmn.cmnModule.TypeS.String), posX2 + 1.6, posY2 + 3.8, 10, 2.2, 0.3)
-                                .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("company_tel"), cmn.cmnModule.TypeS.String), posX2 + 1.6, posY2 + 4.1 + 7.4, 10, 2.2, 0.3)
-                                .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("company_tel"), cmn.cmnModule.TypeS.String), posX2 + 1.7 + 10, posY2 + 4.1 + 7.4, 10, 2.2, 0.3)
+                                .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("company_tel"), cmn.cmnModule.TypeS.Str), posX2 + 1.6, posY2 + 3.8, 10, 2.2, 0.3)
+                                .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("company_tel"), cmn.cmnModule.TypeS.Str), posX2 + 1.6, posY2 + 4.1 + 7.4, 10, 2.2, 0.3)
+                                .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("company_tel"), cmn.cmnModule.TypeS.Str), posX2 + 1.7 + 10, posY2 + 4.1 + 7.4, 10, 2.2, 0.3)
 
                                 '依頼先郵便番号
-                                If cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.String) = "" Then
+                                If cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                                     tel = ""
                                 Else
-                                    tel = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.String), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.String), 4)
+                                    tel = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.Str), 4)
                                 End If
                                 .stringLT(tel, posX2 + 4.6, posY2 + 3.8, 10, 1.2, 0.3)
                                 .stringLT(tel, posX2 + 5.1, posY2 + 4.1 + 7.4, 10, 1.2, 0.3)
                                 .stringLT(tel, posX2 + 5.1 + 9, posY2 + 4.1 + 7.4, 10, 1.2, 0.3)
 
                                 '依頼主住所
-                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("company_add1"), cmn.cmnModule.TypeS.String) + vbNewLine + cmn.cmnModule.BlankCheckValue(dr.Item("company_add2"), cmn.cmnModule.TypeS.String)
+                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("company_add1"), cmn.cmnModule.TypeS.Str) + vbNewLine + cmn.cmnModule.BlankCheckValue(dr.Item("company_add2"), cmn.cmnModule.TypeS.Str)
                                 .stringLT(tel, posX2 + 1.6, posY2 + 4.1, 10, 4.2, 0.6)
                                 .stringLT(tel, posX2 + 1.6, posY2 + 4.4 + 7.4, 10, 5, 0.6)
                                 .stringLT(tel, posX2 + 1.7 + 10, posY2 + 4.4 + 7.4, 10, 4, 0.6)
 
                                 '依頼主会社名
-                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("company_name"), cmn.cmnModule.TypeS.String)
+                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("company_name"), cmn.cmnModule.TypeS.Str)
                                 .stringLT(tel, posX2 + 1.6, posY2 + 4.7, 10, 4.2, 0.3)
                                 .stringLT(tel, posX2 + 1.6, posY2 + 5.0 + 7.4, 10, 5, 0.3)
                                 .stringLT(tel, posX2 + 1.7 + 10, posY2 + 5.0 + 7.4, 10, 4, 0.3)
 
                                 '依頼主名
-                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("daihyo_name"), cmn.cmnModule.TypeS.String) + " "
+                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("daihyo_name"), cmn.cmnModule.TypeS.Str) + " "
                                 .stringLT(tel, posX2 + 1.6, posY2 + 5, 10, 5, 0.4)
                                 .stringLT(tel, posX2 + 1.6, posY2 + 5.3 + 7.4, 10, 7, 0.3)
                                 .stringLT(tel, posX2 + 1.7 + 10, posY2 + 5.3 + 7.4, 10, 5, 0.3)
@@ -579,35 +579,35 @@ Public Class Cpt_A5_inkjet_collect_a4
                     Else   'irai_id <> todoke_id
 
                         '依頼先電話番号
-                        .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.String), posX2 + 1.6, posY2 + 3.8, 10, 2.2, 0.3)
-                        .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.String), posX2 + 1.6, posY2 + 4.1 + 7.4, 10, 2.2, 0.3)
-                        .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.String), posX2 + 1.7 + 10, posY2 + 4.1 + 7.4, 10, 2.2, 0.3)
+                        .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.Str), posX2 + 1.6, posY2 + 3.8, 10, 2.2, 0.3)
+                        .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.Str), posX2 + 1.6, posY2 + 4.1 + 7.4, 10, 2.2, 0.3)
+                        .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.Str), posX2 + 1.7 + 10, posY2 + 4.1 + 7.4, 10, 2.2, 0.3)
 
                         '依頼先郵便番号
-                        If cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.String) = "" Then
+                        If cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                             tel = ""
                         Else
-                            tel = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.String), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.String), 4)
+                            tel = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
                         End If
                         .stringLT(tel, posX2 + 4.6, posY2 + 3.8, 10, 1.2, 0.3)
                         .stringLT(tel, posX2 + 5.1, posY2 + 4.1 + 7.4, 10, 1.2, 0.3)
                         .stringLT(tel, posX2 + 5.1 + 9, posY2 + 4.1 + 7.4, 10, 1.2, 0.3)
 
                         '依頼主住所
-                        tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_add1"), cmn.cmnModule.TypeS.String) + vbNewLine + cmn.cmnModule.BlankCheckValue(dr.Item("irai_add2"), cmn.cmnModule.TypeS.String)
+                        tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_add1"), cmn.cmnModule.TypeS.Str) + vbNewLine + cmn.cmnModule.BlankCheckValue(dr.Item("irai_add2"), cmn.cmnModule.TypeS.Str)
                         .stringLT(tel, posX2 + 1.6, posY2 + 4.1, 10, 4.2, 0.6)
                         .stringLT(tel, posX2 + 1.6, posY2 + 4.4 + 7.4, 10, 5, 0.6)
                         .stringLT(tel, posX2 + 1.7 + 10, posY2 + 4.4 + 7.4, 10, 4, 0.6)
 
                         '依頼主会社名
-                        tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name2"), cmn.cmnModule.TypeS.String)
+                        tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name2"), cmn.cmnModule.TypeS.Str)
                         .stringLT(tel, posX2 + 1.6, posY2 + 4.7, 10, 4.2, 0.3)
                         .stringLT(tel, posX2 + 1.6, posY2 + 5 + 7.4, 10, 5, 0.3)
                         .stringLT(tel, posX2 + 1.7 + 10, posY2 + 5 + 7.4, 10, 4, 0.3)
 
                         '依頼主名
-                        tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name"), cmn.cmnModule.TypeS.String) + " "
-                        Select Case cmn.cmnModule.BlankCheckValue(dr.Item("irai_keisyo"), cmn.cmnModule.TypeS.String)
+                        tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name"), cmn.cmnModule.TypeS.Str) + " "
+                        Select Case cmn.cmnModule.BlankCheckValue(dr.Item("irai_keisyo"), cmn.cmnModule.TypeS.Str)
                             Case "001"
                                 tel = tel & "様"
                             Case "002"
@@ -630,19 +630,19 @@ Public Class Cpt_A5_inkjet_collect_a4
                     ' alone, which is always the case when the daihiki names override. Lines are
                     ' joined with a line break only when something came before them.
                     If dr.Item("print_flg1").ToString = "1" Then
-                        tel = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name1"), cmn.cmnModule.TypeS.String) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su1"), cmn.cmnModule.TypeS.Int) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su1"), cmn.cmnModule.TypeS.Int).ToString), cmn.cmnModule.TypeS.String)
+                        tel = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name1"), cmn.cmnModule.TypeS.Str) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su1"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su1"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
                     End If
                     If dr.Item("print_flg2").ToString = "1" Then
                         If tel <> "" Then
                             tel = tel & vbNewLine
                         End If
-                        tel = tel + cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name2"), cmn.cmnModule.TypeS.String) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su2"), cmn.cmnModule.TypeS.Int) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su2"), cmn.cmnModule.TypeS.Int).ToString), cmn.cmnModule.TypeS.String)
+                        tel = tel + cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name2"), cmn.cmnModule.TypeS.Str) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su2"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su2"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
                     End If
                     If dr.Item("print_flg3").ToString = "1" Then
                         If tel <> "" Then
                             tel = tel & vbNewLine
                         End If
-                        tel = tel + cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name3"), cmn.cmnModule.TypeS.String) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su3"), cmn.cmnModule.TypeS.Int) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su3"), cmn.cmnModule.TypeS.Int).ToString), cmn.cmnModule.TypeS.String)
+                        tel = tel + cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name3"), cmn.cmnModule.TypeS.Str) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su3"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su3"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
                     End If
 
                     .stringLT(tel, posX2 + 1.6, posY2 + 5.5, 12, 4, 1.35)
@@ -653,7 +653,7 @@ Public Class Cpt_A5_inkjet_collect_a4
                     '**********************************************************************************************?
                     tel = ""
                     If dr.Item("tekiyo_print_kbn").ToString = "1" Then
-                        tel = cmn.cmnModule.BlankCheckValue(dr.Item("tekiyo"), cmn.cmnModule.TypeS.String)
+                        tel = cmn.cmnModule.BlankCheckValue(dr.Item("tekiyo"), cmn.cmnModule.TypeS.Str)
                         .stringLT(tel, posX2 + 1.6, posY2 + 6.7, 10, 4, 0.6)
                     End If
 
@@ -661,11 +661,11 @@ Public Class Cpt_A5_inkjet_collect_a4
                     '**********************************************************************************************?
                     tel = ""
                     If dr.Item("nosi_print_kbn").ToString = "1" Then
-                        tel = cmn.cmnModule.BlankCheckValue(dr.Item("nosi"), cmn.cmnModule.TypeS.String)
+                        tel = cmn.cmnModule.BlankCheckValue(dr.Item("nosi"), cmn.cmnModule.TypeS.Str)
                         .stringLT(tel, posX2 + 1.6, posY2 + 7.2, 10, 2.6, 0.6)
                     End If
 
-                    Dim uke As String = cmn.cmnModule.BlankCheckValue(dr.Item("toiawase"), cmn.cmnModule.TypeS.String)
+                    Dim uke As String = cmn.cmnModule.BlankCheckValue(dr.Item("toiawase"), cmn.cmnModule.TypeS.Str)
                     Dim bw1 As GrapeCity.Win.BarCode.GcBarCode
                     Dim im1 As Image
                     If uke <> "" Then
@@ -696,13 +696,13 @@ Public Class Cpt_A5_inkjet_collect_a4
                         ' The year is padded to 4 characters and characters 3 to 4 are taken, so
                         ' 2018 -> "18". A blank year pads to spaces instead of throwing. Month and
                         ' day are padded to 2 with spaces.
-                        .stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_yy"), cmn.cmnModule.TypeS.String).ToString.PadLeft(4, " ").Substring(2, 2) & "年", posX2 + 8.4, posY2 + 1.65, 8, 0.4, 0.3)
-                        .stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_mm"), cmn.cmnModule.TypeS.String).ToString.PadLeft(2, " ") & "月", posX2 + 9.1, posY2 + 1.65, 8, 0.4, 0.3)
-                        .stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_dd"), cmn.cmnModule.TypeS.String).ToString.PadLeft(2, " ") & "日", posX2 + 9.8, posY2 + 1.65, 8, 0.4, 0.3)
+                        .stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_yy"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(4, " ").Substring(2, 2) & "年", posX2 + 8.4, posY2 + 1.65, 8, 0.4, 0.3)
+                        .stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_mm"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(2, " ") & "月", posX2 + 9.1, posY2 + 1.65, 8, 0.4, 0.3)
+                        .stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_dd"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(2, " ") & "日", posX2 + 9.8, posY2 + 1.65, 8, 0.4, 0.3)
 
-                        .stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_yy"), cmn.cmnModule.TypeS.String).ToString.PadLeft(4, " ").Substring(2, 2) & "年", posX2 + 8.2, posY2 + 1.75 + 7.9, 8, 0.4, 0.3)
-                        .stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_mm"), cmn.cmnModule.TypeS.String).ToString.PadLeft(2, " ") & "月", posX2 + 8.9, posY2 + 1.75 + 7.9, 8, 0.4, 0.3)
-                        .stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_dd"), cmn.cmnModule.TypeS.String).ToString.PadLeft(2, " ") & "日", posX2 + 9.6, posY2 + 1.75 + 7.9, 8, 0.4, 0.3)
+                        .stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_yy"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(4, " ").Substring(2, 2) & "年", posX2 + 8.2, posY2 + 1.75 + 7.9, 8, 0.4, 0.3)
+                        .stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_mm"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(2, " ") & "月", posX2 + 8.9, posY2 + 1.75 + 7.9, 8, 0.4, 0.3)
+                        .stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_dd"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(2, " ") & "日", posX2 + 9.6, posY2 + 1.75 + 7.9, 8, 0.4, 0.3)
                     End If
 
                     ' Comparing a String with Nothing in VB treats Nothing as "". A null kibo_dt
@@ -800,7 +800,7 @@ Public Class Cpt_A5_inkjet_collect_a4
 
                     'LCD
                     tel = ""
-                    tel = cmn.cmnModule.BlankCheckValue(dr.Item("lcd"), cmn.cmnModule.TypeS.String)
+                    tel = cmn.cmnModule.BlankCheckValue(dr.Item("lcd"), cmn.cmnModule.TypeS.Str)
                     .stringLT(tel, posX2 + 2.2, posY2 + 8.0, 7, 1, 0.3)
                     .stringLT(tel, posX2 + 9.3, posY2 + 8.43 + 5.2, 7, 1, 0.3)
 
@@ -814,31 +814,31 @@ Public Class Cpt_A5_inkjet_collect_a4
                     .stringLT(ted.Year.ToString.Substring(2, 2) & "年" & ted.Month.ToString("00") & "月" & ted.Day.ToString("00") & "日迄", posX2 + 2.8, posY2 + 7.7, 7, 2.2, 0.4)
 
                     '電話番号2
-                    .stringLC("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_tel"), cmn.cmnModule.TypeS.String), posX2 + 11.6, posY2 + 0.1, 9.5, 6.5, 0.5)
+                    .stringLC("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_tel"), cmn.cmnModule.TypeS.Str), posX2 + 11.6, posY2 + 0.1, 9.5, 6.5, 0.5)
 
                     '郵便番号
                     tel = ""
-                    If cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.String) = "" Then
+                    If cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                         tel = ""
                     Else
-                        tel = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.String), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.String), 4)
+                        tel = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.Str), 4)
                     End If
                     .stringLC(tel, posX2 + 14.8, posY2 + 0.1, 9.5, 6.5, 0.5)
 
                     '住所
                     tel = ""
-                    tel = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_add1"), cmn.cmnModule.TypeS.String) + vbNewLine + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_add2"), cmn.cmnModule.TypeS.String)
+                    tel = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_add1"), cmn.cmnModule.TypeS.Str) + vbNewLine + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_add2"), cmn.cmnModule.TypeS.Str)
                     .stringLT(tel, posX2 + 11.6, posY2 + 0.6, 12, 5.8, 1.1)
 
                     '届け先会社名
                     tel = ""
-                    tel = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_name2"), cmn.cmnModule.TypeS.String)
+                    tel = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_name2"), cmn.cmnModule.TypeS.Str)
                     .stringLT(tel, posX2 + 11.6, posY2 + 1.7, 11, 6.5, 0.5)
 
                     '届け先名
                     tel = ""
-                    tel = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_name"), cmn.cmnModule.TypeS.String) + " "
-                    Select Case cmn.cmnModule.BlankCheckValue(dr.Item("todoke_keisyo"), cmn.cmnModule.TypeS.String)
+                    tel = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_name"), cmn.cmnModule.TypeS.Str) + " "
+                    Select Case cmn.cmnModule.BlankCheckValue(dr.Item("todoke_keisyo"), cmn.cmnModule.TypeS.Str)
                         Case "001"
                             tel = tel & "様"
                         Case "002"
@@ -862,27 +862,27 @@ Public Class Cpt_A5_inkjet_collect_a4
                         Dim irai_print_kbn As String = dr.Item("irai_print_kbn").ToString
                         Select Case irai_print_kbn
                             Case "1"
-                                .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.String), posX2 + 11.6, posY2 + 2.7, 12, 2.2, 0.3)
+                                .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.Str), posX2 + 11.6, posY2 + 2.7, 12, 2.2, 0.3)
 
                                 '依頼先郵便番号
-                                If cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.String) = "" Then
+                                If cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                                     tel = ""
                                 Else
-                                    tel = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.String), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.String), 4)
+                                    tel = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
                                 End If
                                 .stringLT(tel, posX2 + 14.4, posY2 + 2.7, 12, 1.2, 0.3)
 
                                 '依頼主住所
-                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_add1"), cmn.cmnModule.TypeS.String) + vbNewLine + cmn.cmnModule.BlankCheckValue(dr.Item("irai_add2"), cmn.cmnModule.TypeS.String)
+                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_add1"), cmn.cmnModule.TypeS.Str) + vbNewLine + cmn.cmnModule.BlankCheckValue(dr.Item("irai_add2"), cmn.cmnModule.TypeS.Str)
                                 .stringLT(tel, posX2 + 11.6, posY2 + 3.0, 12, 6, 0.7)
 
                                 '依頼主会社名
-                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name2"), cmn.cmnModule.TypeS.String)
+                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name2"), cmn.cmnModule.TypeS.Str)
                                 .stringLT(tel, posX2 + 11.6, posY2 + 3.7, 11, 6, 0.4)
 
                                 '依頼主名
-                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name"), cmn.cmnModule.TypeS.String) + " "
-                                Select Case cmn.cmnModule.BlankCheckValue(dr.Item("irai_keisyo"), cmn.cmnModule.TypeS.String)
+                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name"), cmn.cmnModule.TypeS.Str) + " "
+                                Select Case cmn.cmnModule.BlankCheckValue(dr.Item("irai_keisyo"), cmn.cmnModule.TypeS.Str)
                                     Case "001"
                                         tel = tel & "様"
                                     Case "002"
@@ -896,53 +896,53 @@ Public Class Cpt_A5_inkjet_collect_a4
                             Case "2"
 
                                 '依頼先電話番号
-                                .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("company_tel"), cmn.cmnModule.TypeS.String), posX2 + 11.6, posY2 + 2.7, 12, 2.2, 0.3)
+                                .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("company_tel"), cmn.cmnModule.TypeS.Str), posX2 + 11.6, posY2 + 2.7, 12, 2.2, 0.3)
 
                                 '依頼先郵便番号
-                                If cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.String) = "" Then
+                                If cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                                     tel = ""
                                 Else
-                                    tel = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.String), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.String), 4)
+                                    tel = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.Str), 4)
                                 End If
                                 .stringLT(tel, posX2 + 14.4, posY2 + 2.7, 12, 1.2, 0.3)
 
                                 '依頼主住所
-                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("company_add1"), cmn.cmnModule.TypeS.String) + vbNewLine + cmn.cmnModule.BlankCheckValue(dr.Item("company_add2"), cmn.cmnModule.TypeS.String)
+                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("company_add1"), cmn.cmnModule.TypeS.Str) + vbNewLine + cmn.cmnModule.BlankCheckValue(dr.Item("company_add2"), cmn.cmnModule.TypeS.Str)
                                 .stringLT(tel, posX2 + 11.6, posY2 + 3.0, 12, 6, 0.7)
 
                                 '依頼主会社名
-                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("company_name"), cmn.cmnModule.TypeS.String)
+                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("company_name"), cmn.cmnModule.TypeS.Str)
                                 .stringLT(tel, posX2 + 11.6, posY2 + 3.7, 11, 6, 0.4)
 
                                 '依頼主名
-                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("daihyo_name"), cmn.cmnModule.TypeS.String) + " "
+                                tel = cmn.cmnModule.BlankCheckValue(dr.Item("daihyo_name"), cmn.cmnModule.TypeS.Str) + " "
                                 .stringLT(tel, posX2 + 11.6, posY2 + 4.1, 12, 6, 0.4)
                             Case Else
                         End Select
                     Else   'irai_id <> todoke_id
 
                         '依頼先電話番号
-                        .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.String), posX2 + 11.6, posY2 + 2.7, 12, 2.2, 0.3)
+                        .stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.Str), posX2 + 11.6, posY2 + 2.7, 12, 2.2, 0.3)
 
                         '依頼先郵便番号
-                        If cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.String) = "" Then
+                        If cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                             tel = ""
                         Else
-                            tel = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.String), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.String), 4)
+                            tel = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
                         End If
                         .stringLT(tel, posX2 + 14.4, posY2 + 2.7, 12, 1.2, 0.3)
 
                         '依頼主住所
-                        tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_add1"), cmn.cmnModule.TypeS.String) + vbNewLine + cmn.cmnModule.BlankCheckValue(dr.Item("irai_add2"), cmn.cmnModule.TypeS.String)
+                        tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_add1"), cmn.cmnModule.TypeS.Str) + vbNewLine + cmn.cmnModule.BlankCheckValue(dr.Item("irai_add2"), cmn.cmnModule.TypeS.Str)
                         .stringLT(tel, posX2 + 11.6, posY2 + 3.0, 12, 6, 0.7)
 
                         '依頼主会社名
-                        tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name2"), cmn.cmnModule.TypeS.String)
+                        tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name2"), cmn.cmnModule.TypeS.Str)
                         .stringLT(tel, posX2 + 11.6, posY2 + 3.7, 11, 6, 0.4)
 
                         '依頼主名
-                        tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name"), cmn.cmnModule.TypeS.String) + " "
-                        Select Case cmn.cmnModule.BlankCheckValue(dr.Item("irai_keisyo"), cmn.cmnModule.TypeS.String)
+                        tel = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name"), cmn.cmnModule.TypeS.Str) + " "
+                        Select Case cmn.cmnModule.BlankCheckValue(dr.Item("irai_keisyo"), cmn.cmnModule.TypeS.Str)
                             Case "001"
                                 tel = tel & "様"
                             Case "002"
@@ -960,21 +960,21 @@ Public Class Cpt_A5_inkjet_collect_a4
                     '**********************************************************************************************?
                     tel = ""
                     If dr.Item("print_flg1").ToString = "1" Then
-                        tel = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name1"), cmn.cmnModule.TypeS.String) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su1"), cmn.cmnModule.TypeS.Int) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su1"), cmn.cmnModule.TypeS.Int).ToString), cmn.cmnModule.TypeS.String)
+                        tel = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name1"), cmn.cmnModule.TypeS.Str) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su1"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su1"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
                         .stringLT(tel, posX2 + 11.6, posY2 + 4.4, 8, 8, 0.5)
                     End If
                     '品名2印字
                     '**********************************************************************************************?
                     tel = ""
                     If dr.Item("print_flg2").ToString = "1" Then
-                        tel = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name2"), cmn.cmnModule.TypeS.String) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su2"), cmn.cmnModule.TypeS.Int) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su2"), cmn.cmnModule.TypeS.Int).ToString), cmn.cmnModule.TypeS.String)
+                        tel = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name2"), cmn.cmnModule.TypeS.Str) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su2"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su2"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
                         .stringLT(tel, posX2 + 11.6, posY2 + 4.7, 8, 8, 0.5)
                     End If
                     '品名3印字
                     '**********************************************************************************************?
                     tel = ""
                     If dr.Item("print_flg3").ToString = "1" Then
-                        tel = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name3"), cmn.cmnModule.TypeS.String) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su3"), cmn.cmnModule.TypeS.Int) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su3"), cmn.cmnModule.TypeS.Int).ToString), cmn.cmnModule.TypeS.String)
+                        tel = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name3"), cmn.cmnModule.TypeS.Str) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su3"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su3"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
                         .stringLT(tel, posX2 + 11.6, posY2 + 5.0, 8, 4, 0.3)
                     End If
 
@@ -982,14 +982,14 @@ Public Class Cpt_A5_inkjet_collect_a4
                     '**********************************************************************************************?
                     tel = ""
                     If dr.Item("tekiyo_print_kbn").ToString = "1" Then
-                        tel = cmn.cmnModule.BlankCheckValue(dr.Item("tekiyo"), cmn.cmnModule.TypeS.String)
+                        tel = cmn.cmnModule.BlankCheckValue(dr.Item("tekiyo"), cmn.cmnModule.TypeS.Str)
                     End If
                     '熨斗印字
                     '**********************************************************************************************?
                     If dr.Item("nosi_print_kbn").ToString = "1" Then
                         ' tekiyo and nosi share one field on this part. With tekiyo off and nosi
                         ' on, the text starts with a space.
-                        tel = tel + " " + cmn.cmnModule.BlankCheckValue(dr.Item("nosi"), cmn.cmnModule.TypeS.String)
+                        tel = tel + " " + cmn.cmnModule.BlankCheckValue(dr.Item("nosi"), cmn.cmnModule.TypeS.Str)
                     End If
 
                     .stringLT(tel, posX2 + 11.6, posY2 + 5.3, 8, 5.6, 0.3)
@@ -1017,9 +1017,9 @@ Public Class Cpt_A5_inkjet_collect_a4
 
                     If dr.Item("ukedt_print_kbn").ToString = "1" Then
 
-                        .stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_yy"), cmn.cmnModule.TypeS.String).ToString.PadLeft(4, " ").Substring(2, 2) & "年", posX2 + 18.4, posY2 + 0.6, 8, 0.4, 0.3)
-                        .stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_mm"), cmn.cmnModule.TypeS.String).ToString.PadLeft(2, " ") & "月", posX2 + 19, posY2 + 0.6, 8, 0.4, 0.3)
-                        .stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_dd"), cmn.cmnModule.TypeS.String).ToString.PadLeft(2, " ") & "日", posX2 + 19.55, posY2 + 0.6, 8, 0.4, 0.3)
+                        .stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_yy"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(4, " ").Substring(2, 2) & "年", posX2 + 18.4, posY2 + 0.6, 8, 0.4, 0.3)
+                        .stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_mm"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(2, " ") & "月", posX2 + 19, posY2 + 0.6, 8, 0.4, 0.3)
+                        .stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_dd"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(2, " ") & "日", posX2 + 19.55, posY2 + 0.6, 8, 0.4, 0.3)
                     End If
 
                     If dr.Item("haitatu_print_kbn").ToString = "1" AndAlso dr.Item("kibo_dt").ToString <> Nothing Then
@@ -1061,7 +1061,7 @@ Public Class Cpt_A5_inkjet_collect_a4
 
                     'LCD
                     tel = ""
-                    tel = cmn.cmnModule.BlankCheckValue(dr.Item("lcd"), cmn.cmnModule.TypeS.String)
+                    tel = cmn.cmnModule.BlankCheckValue(dr.Item("lcd"), cmn.cmnModule.TypeS.Str)
                     .stringLT(tel, posX2 + 19.35, posY2 + 3.85, 7, 1, 0.3)
 
                     '電話番号

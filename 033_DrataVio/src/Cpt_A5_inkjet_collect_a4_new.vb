@@ -230,18 +230,18 @@ Public Class Cpt_A5_inkjet_collect_a4_new
                     For Each row As DataRow In ds.Tables(0).Rows
                         ' Only rows with prtno "240" are used. Rows for other values in the same
                         ' file are ignored.
-                        If BlankCheckValue(row("prtno"), TypeS.S_Char).ToString() = "240" Then
+                        If BlankCheckValue(row("prtno"), TypeS.Str).ToString() = "240" Then
                             datalist = CType(Array.CreateInstance(GetType(String), 10), String())
-                            datalist(0) = BlankCheckValue(row("prtno"), TypeS.S_Char).ToString()
-                            datalist(1) = BlankCheckValue(row("x"), TypeS.S_Char).ToString()
-                            datalist(2) = BlankCheckValue(row("y"), TypeS.S_Char).ToString()
-                            datalist(3) = BlankCheckValue(row("x1"), TypeS.S_Char).ToString()
-                            datalist(4) = BlankCheckValue(row("y1"), TypeS.S_Char).ToString()
-                            datalist(5) = BlankCheckValue(row("wid"), TypeS.S_Char).ToString()
-                            datalist(6) = BlankCheckValue(row("heig"), TypeS.S_Char).ToString()
-                            datalist(7) = BlankCheckValue(row("syurui"), TypeS.S_Char).ToString()
-                            datalist(8) = BlankCheckValue(row("moji"), TypeS.S_Char).ToString()
-                            datalist(9) = BlankCheckValue(row("mojisize"), TypeS.S_Char).ToString()
+                            datalist(0) = BlankCheckValue(row("prtno"), TypeS.Str).ToString()
+                            datalist(1) = BlankCheckValue(row("x"), TypeS.Str).ToString()
+                            datalist(2) = BlankCheckValue(row("y"), TypeS.Str).ToString()
+                            datalist(3) = BlankCheckValue(row("x1"), TypeS.Str).ToString()
+                            datalist(4) = BlankCheckValue(row("y1"), TypeS.Str).ToString()
+                            datalist(5) = BlankCheckValue(row("wid"), TypeS.Str).ToString()
+                            datalist(6) = BlankCheckValue(row("heig"), TypeS.Str).ToString()
+                            datalist(7) = BlankCheckValue(row("syurui"), TypeS.Str).ToString()
+                            datalist(8) = BlankCheckValue(row("moji"), TypeS.Str).ToString()
+                            datalist(9) = BlankCheckValue(row("mojisize"), TypeS.Str).ToString()
                             fixprintdata.Add(datalist)
 
                         End If
@@ -259,18 +259,18 @@ Public Class Cpt_A5_inkjet_collect_a4_new
                     ds.ReadXml(My.Application.Info.DirectoryPath & "\fixb2print.xml")
                     If ds.Tables.Count > 0 Then
                         For Each row As DataRow In ds.Tables(0).Rows
-                            If BlankCheckValue(row("prtno"), TypeS.S_Char).ToString() = "240" Then
+                            If BlankCheckValue(row("prtno"), TypeS.Str).ToString() = "240" Then
                                 datalist = CType(Array.CreateInstance(GetType(String), 10), String())
-                                datalist(0) = BlankCheckValue(row("prtno"), TypeS.S_Char).ToString()
-                                datalist(1) = BlankCheckValue(row("x"), TypeS.S_Char).ToString()
-                                datalist(2) = BlankCheckValue(row("y"), TypeS.S_Char).ToString()
-                                datalist(3) = BlankCheckValue(row("x1"), TypeS.S_Char).ToString()
-                                datalist(4) = BlankCheckValue(row("y1"), TypeS.S_Char).ToString()
-                                datalist(5) = BlankCheckValue(row("wid"), TypeS.S_Char).ToString()
-                                datalist(6) = BlankCheckValue(row("heig"), TypeS.S_Char).ToString()
-                                datalist(7) = BlankCheckValue(row("syurui"), TypeS.S_Char).ToString()
-                                datalist(8) = BlankCheckValue(row("moji"), TypeS.S_Char).ToString()
-                                datalist(9) = BlankCheckValue(row("mojisize"), TypeS.S_Char).ToString()
+                                datalist(0) = BlankCheckValue(row("prtno"), TypeS.Str).ToString()
+                                datalist(1) = BlankCheckValue(row("x"), TypeS.Str).ToString()
+                                datalist(2) = BlankCheckValue(row("y"), TypeS.Str).ToString()
+                                datalist(3) = BlankCheckValue(row("x1"), TypeS.Str).ToString()
+                                datalist(4) = BlankCheckValue(row("y1"), TypeS.Str).ToString()
+                                datalist(5) = BlankCheckValue(row("wid"), TypeS.Str).ToString()
+                                datalist(6) = BlankCheckValue(row("heig"), TypeS.Str).ToString()
+                                datalist(7) = BlankCheckValue(row("syurui"), TypeS.Str).ToString()
+                                datalist(8) = BlankCheckValue(row("moji"), TypeS.Str).ToString()
+                                datalist(9) = BlankCheckValue(row("mojisize"), TypeS.Str).ToString()
                                 fixprintdata.Add(datalist)
 
                             End If
@@ -387,7 +387,7 @@ Public Class Cpt_A5_inkjet_collect_a4_new
 
 
             Dim siwake_cd As String
-            If BlankCheckValue(r.Item("siwake_cd").ToString(), TypeS.S_Char) = "" Then
+            If BlankCheckValue(r.Item("siwake_cd").ToString(), TypeS.Str) = "" Then
                 siwake_cd = ""
             Else
                 ' Drops the first character and keeps the next six, so siwake_cd must be at least
@@ -433,36 +433,36 @@ Public Class Cpt_A5_inkjet_collect_a4_new
             wktext = ""
             ' Recipient data is drawn three times: in the top area, y + 7.9 lower down, and 10
             ' further to the right. Any field added here needs all three copies.
-            list.stringLT("TEL." + BlankCheckValue(r.Item("todoke_tel"), TypeS.S_Char), x + 1.6, y + 1.15, 9.5, 3.5, 0.5)
-            list.stringLT("TEL." + BlankCheckValue(r.Item("todoke_tel"), TypeS.S_Char), x + 1.6, y + 1.5 + 7.9, 9.5, 3.5, 0.5)
-            list.stringLT("TEL." + BlankCheckValue(r.Item("todoke_tel"), TypeS.S_Char), x + 1.7 + 10, y + 1.7 + 7.9, 9.5, 3.5, 0.3)
+            list.stringLT("TEL." + BlankCheckValue(r.Item("todoke_tel"), TypeS.Str), x + 1.6, y + 1.15, 9.5, 3.5, 0.5)
+            list.stringLT("TEL." + BlankCheckValue(r.Item("todoke_tel"), TypeS.Str), x + 1.6, y + 1.5 + 7.9, 9.5, 3.5, 0.5)
+            list.stringLT("TEL." + BlankCheckValue(r.Item("todoke_tel"), TypeS.Str), x + 1.7 + 10, y + 1.7 + 7.9, 9.5, 3.5, 0.3)
 
-            If BlankCheckValue(r.Item("todoke_zip"), TypeS.S_Char) = "" Then
+            If BlankCheckValue(r.Item("todoke_zip"), TypeS.Str) = "" Then
                 wktext = ""
             Else
                 ' Formats a postal code as "〒" + first three + "-" + rest. Example: "1234567"
                 ' gives "〒123-4567". Mid does not throw on short input, so "12" gives "〒12-".
-                wktext = "〒" & Mid(BlankCheckValue(r.Item("todoke_zip"), TypeS.S_Char), 1, 3) &
-                        "-" & Mid(BlankCheckValue(r.Item("todoke_zip"), TypeS.S_Char), 4)
+                wktext = "〒" & Mid(BlankCheckValue(r.Item("todoke_zip"), TypeS.Str), 1, 3) &
+                        "-" & Mid(BlankCheckValue(r.Item("todoke_zip"), TypeS.Str), 4)
             End If
             list.stringLT(wktext, x + 4.8, y + 1.15, 9.5, 2, 0.5)
             list.stringLT(wktext, x + 4.6, y + 1.5 + 7.9, 9.5, 2, 0.3)
             list.stringLT(wktext, x + 4.7 + 10, y + 1.7 + 7.9, 9.5, 2, 0.3)
 
-            wktext = BlankCheckValue(r.Item("todoke_add1"), TypeS.S_Char) + vbCrLf +
-                    BlankCheckValue(r.Item("todoke_add2"), TypeS.S_Char)
+            wktext = BlankCheckValue(r.Item("todoke_add1"), TypeS.Str) + vbCrLf +
+                    BlankCheckValue(r.Item("todoke_add2"), TypeS.Str)
             list.stringLT(wktext, x + 1.6, y + 1.6, 12, 5.2, 1)
             list.stringLT(wktext, x + 1.6, y + 1.9 + 7.9, 12, 5.5, 0.8)
-            list.stringLT(wktext + vbCrLf + BlankCheckValue(r.Item("todoke_name2"), TypeS.S_Char), x + 1.7 + 10, y + 1.9 + 7.95, 12, 4.5, 1.2)
+            list.stringLT(wktext + vbCrLf + BlankCheckValue(r.Item("todoke_name2"), TypeS.Str), x + 1.7 + 10, y + 1.9 + 7.95, 12, 4.5, 1.2)
 
-            wktext = BlankCheckValue(r.Item("todoke_name2"), TypeS.S_Char)
+            wktext = BlankCheckValue(r.Item("todoke_name2"), TypeS.Str)
             list.stringLT(wktext, x + 1.6, y + 2.6, 12, 5.2, 0.5)
             list.stringLT(wktext, x + 1.6, y + 2.7 + 7.9, 12, 5.5, 0.4)
 
-            wktext = BlankCheckValue(r.Item("todoke_name"), TypeS.S_Char) + " "
+            wktext = BlankCheckValue(r.Item("todoke_name"), TypeS.Str) + " "
             ' Codes 001, 002 and 003 choose the honorific. Any other code, including blank, gets
             ' the same suffix as 001.
-            Select Case BlankCheckValue(r.Item("todoke_keisyo"), TypeS.S_Char)
+            Select Case BlankCheckValue(r.Item("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     wktext = wktext & "様"
                 Case "002"
@@ -486,33 +486,33 @@ Public Class Cpt_A5_inkjet_collect_a4_new
             If r.Item("irai_id").ToString() = r.Item("todoke_id").ToString() Then
                 Select Case r.Item("irai_print_kbn").ToString()
                     Case "1"
-                        list.stringLT("TEL." + BlankCheckValue(r.Item("irai_tel"), TypeS.S_Char), x + 1.6, y + 3.8, 10, 2.2, 0.3)
-                        list.stringLT("TEL." + BlankCheckValue(r.Item("irai_tel"), TypeS.S_Char), x + 1.6, y + 4.1 + 7.4, 10, 2.2, 0.3)
-                        list.stringLT("TEL." + BlankCheckValue(r.Item("irai_tel"), TypeS.S_Char), x + 1.7 + 10, y + 4.1 + 7.4, 10, 2.2, 0.3)
+                        list.stringLT("TEL." + BlankCheckValue(r.Item("irai_tel"), TypeS.Str), x + 1.6, y + 3.8, 10, 2.2, 0.3)
+                        list.stringLT("TEL." + BlankCheckValue(r.Item("irai_tel"), TypeS.Str), x + 1.6, y + 4.1 + 7.4, 10, 2.2, 0.3)
+                        list.stringLT("TEL." + BlankCheckValue(r.Item("irai_tel"), TypeS.Str), x + 1.7 + 10, y + 4.1 + 7.4, 10, 2.2, 0.3)
 
-                        If BlankCheckValue(r.Item("irai_zip"), TypeS.S_Char) = "" Then
+                        If BlankCheckValue(r.Item("irai_zip"), TypeS.Str) = "" Then
                             wktext = ""
                         Else
-                            wktext = "〒" & Mid(BlankCheckValue(r.Item("irai_zip"), TypeS.S_Char), 1, 3) &
-                                    "-" & Mid(BlankCheckValue(r.Item("irai_zip"), TypeS.S_Char), 4)
+                            wktext = "〒" & Mid(BlankCheckValue(r.Item("irai_zip"), TypeS.Str), 1, 3) &
+                                    "-" & Mid(BlankCheckValue(r.Item("irai_zip"), TypeS.Str), 4)
                         End If
                         list.stringLT(wktext, x + 4.6, y + 3.8, 10, 1.2, 0.3)
                         list.stringLT(wktext, x + 5.1, y + 4.1 + 7.4, 10, 1.2, 0.3)
                         list.stringLT(wktext, x + 5.1 + 9, y + 4.1 + 7.4, 10, 1.2, 0.3)
 
-                        wktext = BlankCheckValue(r.Item("irai_add1"), TypeS.S_Char) + vbCrLf +
-                                BlankCheckValue(r.Item("irai_add2"), TypeS.S_Char)
+                        wktext = BlankCheckValue(r.Item("irai_add1"), TypeS.Str) + vbCrLf +
+                                BlankCheckValue(r.Item("irai_add2"), TypeS.Str)
                         list.stringLT(wktext, x + 1.6, y + 4.1, 10, 4.2, 0.6)
                         list.stringLT(wktext, x + 1.6, y + 4.4 + 7.4, 10, 5, 0.6)
                         list.stringLT(wktext, x + 1.7 + 10, y + 4.4 + 7.4, 10, 4, 0.6)
 
-                        wktext = BlankCheckValue(r.Item("irai_name2"), TypeS.S_Char)
+                        wktext = BlankCheckValue(r.Item("irai_name2"), TypeS.Str)
                         list.stringLT(wktext, x + 1.6, y + 4.7, 10, 4.2, 0.3)
                         list.stringLT(wktext, x + 1.6, y + 5.0 + 7.4, 10, 5, 0.3)
                         list.stringLT(wktext, x + 1.7 + 10, y + 5.0 + 7.4, 10, 4, 0.3)
 
-                        wktext = BlankCheckValue(r.Item("irai_name"), TypeS.S_Char) + " "
-                        Select Case BlankCheckValue(r.Item("irai_keisyo"), TypeS.S_Char)
+                        wktext = BlankCheckValue(r.Item("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(r.Item("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 wktext = wktext & "様"
                             Case "002"
@@ -527,32 +527,32 @@ Public Class Cpt_A5_inkjet_collect_a4_new
                         list.stringLT(wktext, x + 1.7 + 10, y + 5.3 + 7.4, 10, 5, 0.3)
 
                     Case "2"
-                        list.stringLT("TEL." + BlankCheckValue(r.Item("company_tel"), TypeS.S_Char), x + 1.6, y + 3.8, 10, 2.2, 0.3)
-                        list.stringLT("TEL." + BlankCheckValue(r.Item("company_tel"), TypeS.S_Char), x + 1.6, y + 4.1 + 7.4, 10, 2.2, 0.3)
-                        list.stringLT("TEL." + BlankCheckValue(r.Item("company_tel"), TypeS.S_Char), x + 1.7 + 10, y + 4.1 + 7.4, 10, 2.2, 0.3)
+                        list.stringLT("TEL." + BlankCheckValue(r.Item("company_tel"), TypeS.Str), x + 1.6, y + 3.8, 10, 2.2, 0.3)
+                        list.stringLT("TEL." + BlankCheckValue(r.Item("company_tel"), TypeS.Str), x + 1.6, y + 4.1 + 7.4, 10, 2.2, 0.3)
+                        list.stringLT("TEL." + BlankCheckValue(r.Item("company_tel"), TypeS.Str), x + 1.7 + 10, y + 4.1 + 7.4, 10, 2.2, 0.3)
 
-                        If BlankCheckValue(r.Item("company_zip"), TypeS.S_Char) = "" Then
+                        If BlankCheckValue(r.Item("company_zip"), TypeS.Str) = "" Then
                             wktext = ""
                         Else
-                            wktext = "〒" & Mid(BlankCheckValue(r.Item("company_zip"), TypeS.S_Char), 1, 3) &
-                                    "-" & Mid(BlankCheckValue(r.Item("company_zip"), TypeS.S_Char), 4)
+                            wktext = "〒" & Mid(BlankCheckValue(r.Item("company_zip"), TypeS.Str), 1, 3) &
+                                    "-" & Mid(BlankCheckValue(r.Item("company_zip"), TypeS.Str), 4)
                         End If
                         list.stringLT(wktext, x + 4.6, y + 3.8, 10, 1.2, 0.3)
                         list.stringLT(wktext, x + 5.1, y + 4.1 + 7.4, 10, 1.2, 0.3)
                         list.stringLT(wktext, x + 5.1 + 9, y + 4.1 + 7.4, 10, 1.2, 0.3)
 
-                        wktext = BlankCheckValue(r.Item("company_add1"), TypeS.S_Char) + vbCrLf +
-                                BlankCheckValue(r.Item("company_add2"), TypeS.S_Char)
+                        wktext = BlankCheckValue(r.Item("company_add1"), TypeS.Str) + vbCrLf +
+                                BlankCheckValue(r.Item("company_add2"), TypeS.Str)
                         list.stringLT(wktext, x + 1.6, y + 4.1, 10, 4.2, 0.6)
                         list.stringLT(wktext, x + 1.6, y + 4.4 + 7.4, 10, 5, 0.6)
                         list.stringLT(wktext, x + 1.7 + 10, y + 4.4 + 7.4, 10, 4, 0.6)
 
-                        wktext = BlankCheckValue(r.Item("company_name"), TypeS.S_Char)
+                        wktext = BlankCheckValue(r.Item("company_name"), TypeS.Str)
                         list.stringLT(wktext, x + 1.6, y + 4.7, 10, 4.2, 0.3)
                         list.stringLT(wktext, x + 1.6, y + 5.0 + 7.4, 10, 5, 0.3)
                         list.stringLT(wktext, x + 1.7 + 10, y + 5.0 + 7.4, 10, 4, 0.3)
 
-                        wktext = BlankCheckValue(r.Item("daihyo_name"), TypeS.S_Char) + " "
+                        wktext = BlankCheckValue(r.Item("daihyo_name"), TypeS.Str) + " "
                         list.stringLT(wktext, x + 1.6, y + 5, 10, 5, 0.4)
                         list.stringLT(wktext, x + 1.6, y + 5.3 + 7.4, 10, 7, 0.3)
                         list.stringLT(wktext, x + 1.7 + 10, y + 5.3 + 7.4, 10, 5, 0.3)
@@ -560,33 +560,33 @@ Public Class Cpt_A5_inkjet_collect_a4_new
                 End Select
             Else
 
-                list.stringLT("TEL." + BlankCheckValue(r.Item("irai_tel"), TypeS.S_Char), x + 1.6, y + 3.8, 10, 2.2, 0.3)
-                list.stringLT("TEL." + BlankCheckValue(r.Item("irai_tel"), TypeS.S_Char), x + 1.6, y + 4.1 + 7.4, 10, 2.2, 0.3)
-                list.stringLT("TEL." + BlankCheckValue(r.Item("irai_tel"), TypeS.S_Char), x + 1.7 + 10, y + 4.1 + 7.4, 10, 2.2, 0.3)
+                list.stringLT("TEL." + BlankCheckValue(r.Item("irai_tel"), TypeS.Str), x + 1.6, y + 3.8, 10, 2.2, 0.3)
+                list.stringLT("TEL." + BlankCheckValue(r.Item("irai_tel"), TypeS.Str), x + 1.6, y + 4.1 + 7.4, 10, 2.2, 0.3)
+                list.stringLT("TEL." + BlankCheckValue(r.Item("irai_tel"), TypeS.Str), x + 1.7 + 10, y + 4.1 + 7.4, 10, 2.2, 0.3)
 
-                If BlankCheckValue(r.Item("irai_zip"), TypeS.S_Char) = "" Then
+                If BlankCheckValue(r.Item("irai_zip"), TypeS.Str) = "" Then
                     wktext = ""
                 Else
-                    wktext = "〒" & Mid(BlankCheckValue(r.Item("irai_zip"), TypeS.S_Char), 1, 3) &
-                            "-" & Mid(BlankCheckValue(r.Item("irai_zip"), TypeS.S_Char), 4)
+                    wktext = "〒" & Mid(BlankCheckValue(r.Item("irai_zip"), TypeS.Str), 1, 3) &
+                            "-" & Mid(BlankCheckValue(r.Item("irai_zip"), TypeS.Str), 4)
                 End If
                 list.stringLT(wktext, x + 4.6, y + 3.8, 10, 1.2, 0.3)
                 list.stringLT(wktext, x + 5.1, y + 4.1 + 7.4, 10, 1.2, 0.3)
                 list.stringLT(wktext, x + 5.1 + 9, y + 4.1 + 7.4, 10, 1.2, 0.3)
 
-                wktext = BlankCheckValue(r.Item("irai_add1"), TypeS.S_Char) + vbCrLf +
-                        BlankCheckValue(r.Item("irai_add2"), TypeS.S_Char)
+                wktext = BlankCheckValue(r.Item("irai_add1"), TypeS.Str) + vbCrLf +
+                        BlankCheckValue(r.Item("irai_add2"), TypeS.Str)
                 list.stringLT(wktext, x + 1.6, y + 4.1, 10, 4.2, 0.6)
                 list.stringLT(wktext, x + 1.6, y + 4.4 + 7.4, 10, 5, 0.6)
                 list.stringLT(wktext, x + 1.7 + 10, y + 4.4 + 7.4, 10, 4, 0.6)
 
-                wktext = BlankCheckValue(r.Item("irai_name2"), TypeS.S_Char)
+                wktext = BlankCheckValue(r.Item("irai_name2"), TypeS.Str)
                 list.stringLT(wktext, x + 1.6, y + 4.7, 10, 4.2, 0.3)
                 list.stringLT(wktext, x + 1.6, y + 5 + 7.4, 10, 5, 0.3)
                 list.stringLT(wktext, x + 1.7 + 10, y + 5 + 7.4, 10, 4, 0.3)
 
-                wktext = BlankCheckValue(r.Item("irai_name"), TypeS.S_Char) + " "
-                Select Case BlankCheckValue(r.Item("irai_keisyo"), TypeS.S_Char)
+                wktext = BlankCheckValue(r.Item("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(r.Item("irai_keisyo"), TypeS.Str)
                     Case "001"
                         wktext = wktext & "様"
                     Case "002"
@@ -606,8 +606,8 @@ Public Class Cpt_A5_inkjet_collect_a4_new
             If r.Item("print_flg1").ToString() = "1" Then
                 ' A quantity of 0 omits the " × n" suffix. Override goods names from KronekoB2
                 ' always have quantity 0.
-                wktext = BlankCheckValue(BlankCheckValue(r.Item("syohin_name1"), TypeS.S_Char) &
-                    IIf(BlankCheckValue(r.Item("Syohin_su1"), TypeS.S_Num) = 0, "", " × " & BlankCheckValue(r.Item("Syohin_su1"), TypeS.S_Num).ToString()), TypeS.S_Char)
+                wktext = BlankCheckValue(BlankCheckValue(r.Item("syohin_name1"), TypeS.Str) &
+                    IIf(BlankCheckValue(r.Item("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(r.Item("Syohin_su1"), TypeS.Num).ToString()), TypeS.Str)
             End If
 
             If r.Item("print_flg2").ToString() = "1" Then
@@ -616,16 +616,16 @@ Public Class Cpt_A5_inkjet_collect_a4_new
                 If wktext <> "" Then
                     wktext = wktext & vbCrLf
                 End If
-                wktext = wktext + BlankCheckValue(BlankCheckValue(r.Item("syohin_name2"), TypeS.S_Char) &
-                    IIf(BlankCheckValue(r.Item("Syohin_su2"), TypeS.S_Num) = 0, "", " × " & BlankCheckValue(r.Item("Syohin_su2"), TypeS.S_Num).ToString()), TypeS.S_Char)
+                wktext = wktext + BlankCheckValue(BlankCheckValue(r.Item("syohin_name2"), TypeS.Str) &
+                    IIf(BlankCheckValue(r.Item("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(r.Item("Syohin_su2"), TypeS.Num).ToString()), TypeS.Str)
             End If
 
             If r.Item("print_flg3").ToString() = "1" Then
                 If wktext <> "" Then
                     wktext = wktext & vbCrLf
                 End If
-                wktext = wktext + BlankCheckValue(BlankCheckValue(r.Item("syohin_name3"), TypeS.S_Char) &
-                  IIf(BlankCheckValue(r.Item("Syohin_su3"), TypeS.S_Num) = 0, "", " × " & BlankCheckValue(r.Item("Syohin_su3"), TypeS.S_Num).ToString()), TypeS.S_Char)
+                wktext = wktext + BlankCheckValue(BlankCheckValue(r.Item("syohin_name3"), TypeS.Str) &
+                  IIf(BlankCheckValue(r.Item("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(r.Item("Syohin_su3"), TypeS.Num).ToString()), TypeS.Str)
             End If
 
             list.stringLT(wktext, x + 1.6, y + 5.5, 12, 4, 1.35)
@@ -635,18 +635,18 @@ Public Class Cpt_A5_inkjet_collect_a4_new
 
             wktext = ""
             If r.Item("tekiyo_print_kbn").ToString() = "1" Then
-                wktext = BlankCheckValue(r.Item("tekiyo"), TypeS.S_Char)
+                wktext = BlankCheckValue(r.Item("tekiyo"), TypeS.Str)
                 list.stringLT(wktext, x + 1.6, y + 6.7, 10, 4, 0.6)
             End If
 
             wktext = ""
             If r.Item("nosi_print_kbn").ToString() = "1" Then
-                wktext = BlankCheckValue(r.Item("nosi"), TypeS.S_Char)
+                wktext = BlankCheckValue(r.Item("nosi"), TypeS.Str)
                 list.stringLT(wktext, x + 1.6, y + 7.2, 10, 2.6, 0.6)
             End If
 
 
-            toiawase = BlankCheckValue(r.Item("toiawase"), TypeS.S_Char)
+            toiawase = BlankCheckValue(r.Item("toiawase"), TypeS.Str)
             If toiawase <> "" Then
                 ' toiawase must be at least 12 characters, or Substring throws; there is no Try
                 ' here. Example: "111111111111" prints as "1111-1111-1111". The same text is drawn
@@ -671,13 +671,13 @@ Public Class Cpt_A5_inkjet_collect_a4_new
 
                 ' Left-padding to 4 characters keeps Substring(2, 2) from throwing on short
                 ' values. A four-digit year keeps its last two digits.
-                list.stringLT(BlankCheckValue(r.Item("ukedt_yy"), TypeS.S_Char).ToString().PadLeft(4, " "c).Substring(2, 2) & "年", x + 8.4, y + 1.65, 8, 0.4, 0.3)
-                list.stringLT(BlankCheckValue(r.Item("ukedt_mm"), TypeS.S_Char).ToString().PadLeft(2, " "c) & "月", x + 9.1, y + 1.65, 8, 0.4, 0.3)
-                list.stringLT(BlankCheckValue(r.Item("ukedt_dd"), TypeS.S_Char).ToString().PadLeft(2, " "c) & "日", x + 9.8, y + 1.65, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(r.Item("ukedt_yy"), TypeS.Str).ToString().PadLeft(4, " "c).Substring(2, 2) & "年", x + 8.4, y + 1.65, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(r.Item("ukedt_mm"), TypeS.Str).ToString().PadLeft(2, " "c) & "月", x + 9.1, y + 1.65, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(r.Item("ukedt_dd"), TypeS.Str).ToString().PadLeft(2, " "c) & "日", x + 9.8, y + 1.65, 8, 0.4, 0.3)
 
-                list.stringLT(BlankCheckValue(r.Item("ukedt_yy"), TypeS.S_Char).ToString().PadLeft(4, " "c).Substring(2, 2) & "年", x + 8.2, y + 1.75 + 7.9, 8, 0.4, 0.3)
-                list.stringLT(BlankCheckValue(r.Item("ukedt_mm"), TypeS.S_Char).ToString().PadLeft(2, " "c) & "月", x + 8.9, y + 1.75 + 7.9, 8, 0.4, 0.3)
-                list.stringLT(BlankCheckValue(r.Item("ukedt_dd"), TypeS.S_Char).ToString().PadLeft(2, " "c) & "日", x + 9.6, y + 1.75 + 7.9, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(r.Item("ukedt_yy"), TypeS.Str).ToString().PadLeft(4, " "c).Substring(2, 2) & "年", x + 8.2, y + 1.75 + 7.9, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(r.Item("ukedt_mm"), TypeS.Str).ToString().PadLeft(2, " "c) & "月", x + 8.9, y + 1.75 + 7.9, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(r.Item("ukedt_dd"), TypeS.Str).ToString().PadLeft(2, " "c) & "日", x + 9.6, y + 1.75 + 7.9, 8, 0.4, 0.3)
 
 
             End If
@@ -781,7 +781,7 @@ Public Class Cpt_A5_inkjet_collect_a4_new
 
             'todoke--
             wktext = ""
-            wktext = BlankCheckValue(r.Item("lcd"), TypeS.S_Char)
+            wktext = BlankCheckValue(r.Item("lcd"), TypeS.Str)
             list.stringLT(wktext, x + 2.2, y + 8.0, 7, 1, 0.3)
             list.stringLT(wktext, x + 9.3, y + 8.43 + 5.2, 7, 1, 0.3)
             list.stringLT("0120-01-9625", x + 5.4, y + 8.45 + 5.2, 8, 2.2, 0.4)
@@ -794,26 +794,26 @@ Public Class Cpt_A5_inkjet_collect_a4_new
             list.stringLT(lyear.Year.ToString().Substring(2, 2) & "年" & lyear.Month.ToString("00") & "月" & lyear.Day.ToString("00") & "日迄", x + 2.8, y + 7.7, 7, 2.2, 0.4)
 
             'tel No--
-            list.stringLC("TEL." + BlankCheckValue(r.Item("todoke_tel"), TypeS.S_Char), x + 11.6, y + 0.1, 9.5, 6.5, 0.5)
+            list.stringLC("TEL." + BlankCheckValue(r.Item("todoke_tel"), TypeS.Str), x + 11.6, y + 0.1, 9.5, 6.5, 0.5)
             wktext = ""
-            If BlankCheckValue(r.Item("todoke_zip"), TypeS.S_Char) = "" Then
+            If BlankCheckValue(r.Item("todoke_zip"), TypeS.Str) = "" Then
                 wktext = ""
             Else
-                wktext = "〒" & Mid(BlankCheckValue(r.Item("todoke_zip"), TypeS.S_Char), 1, 3) &
-                        "-" & Mid(BlankCheckValue(r.Item("todoke_zip"), TypeS.S_Char), 4)
+                wktext = "〒" & Mid(BlankCheckValue(r.Item("todoke_zip"), TypeS.Str), 1, 3) &
+                        "-" & Mid(BlankCheckValue(r.Item("todoke_zip"), TypeS.Str), 4)
             End If
             list.stringLC(wktext, x + 14.8, y + 0.1, 9.5, 6.5, 0.5)
 
             wktext = ""
-            wktext = BlankCheckValue(r.Item("todoke_add1"), TypeS.S_Char) + vbCrLf +
-                    BlankCheckValue(r.Item("todoke_add2"), TypeS.S_Char)
+            wktext = BlankCheckValue(r.Item("todoke_add1"), TypeS.Str) + vbCrLf +
+                    BlankCheckValue(r.Item("todoke_add2"), TypeS.Str)
             list.stringLT(wktext, x + 11.6, y + 0.6, 12, 5.8, 1.1)
             wktext = ""
-            wktext = BlankCheckValue(r.Item("todoke_name2"), TypeS.S_Char)
+            wktext = BlankCheckValue(r.Item("todoke_name2"), TypeS.Str)
             list.stringLT(wktext, x + 11.6, y + 1.7, 11, 6.5, 0.5)
             wktext = ""
-            wktext = BlankCheckValue(r.Item("todoke_name"), TypeS.S_Char) + " "
-            Select Case BlankCheckValue(r.Item("todoke_keisyo"), TypeS.S_Char)
+            wktext = BlankCheckValue(r.Item("todoke_name"), TypeS.Str) + " "
+            Select Case BlankCheckValue(r.Item("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     wktext = wktext & "様"
                 Case "002"
@@ -831,21 +831,21 @@ Public Class Cpt_A5_inkjet_collect_a4_new
             If r.Item("irai_id").ToString() = r.Item("todoke_id").ToString() Then
                 Select Case r.Item("irai_print_kbn").ToString()
                     Case "1"
-                        list.stringLT("TEL." + BlankCheckValue(r.Item("irai_tel"), TypeS.S_Char), x + 11.6, y + 2.7, 12, 2.2, 0.3)
-                        If BlankCheckValue(r.Item("irai_zip"), TypeS.S_Char) = "" Then
+                        list.stringLT("TEL." + BlankCheckValue(r.Item("irai_tel"), TypeS.Str), x + 11.6, y + 2.7, 12, 2.2, 0.3)
+                        If BlankCheckValue(r.Item("irai_zip"), TypeS.Str) = "" Then
                             wktext = ""
                         Else
-                            wktext = "〒" & Mid(BlankCheckValue(r.Item("irai_zip"), TypeS.S_Char), 1, 3) &
-                                    "-" & Mid(BlankCheckValue(r.Item("irai_zip"), TypeS.S_Char), 4)
+                            wktext = "〒" & Mid(BlankCheckValue(r.Item("irai_zip"), TypeS.Str), 1, 3) &
+                                    "-" & Mid(BlankCheckValue(r.Item("irai_zip"), TypeS.Str), 4)
                         End If
                         list.stringLT(wktext, x + 14.4, y + 2.7, 12, 1.2, 0.3)
-                        wktext = BlankCheckValue(r.Item("irai_add1"), TypeS.S_Char) + vbCrLf +
-                                BlankCheckValue(r.Item("irai_add2"), TypeS.S_Char)
+                        wktext = BlankCheckValue(r.Item("irai_add1"), TypeS.Str) + vbCrLf +
+                                BlankCheckValue(r.Item("irai_add2"), TypeS.Str)
                         list.stringLT(wktext, x + 11.6, y + 3.0, 12, 6, 0.7)
-                        wktext = BlankCheckValue(r.Item("irai_name2"), TypeS.S_Char)
+                        wktext = BlankCheckValue(r.Item("irai_name2"), TypeS.Str)
                         list.stringLT(wktext, x + 11.6, y + 3.7, 11, 6, 0.4)
-                        wktext = BlankCheckValue(r.Item("irai_name"), TypeS.S_Char) + " "
-                        Select Case BlankCheckValue(r.Item("irai_keisyo"), TypeS.S_Char)
+                        wktext = BlankCheckValue(r.Item("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(r.Item("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 wktext = wktext & "様"
                             Case "002"
@@ -858,38 +858,38 @@ Public Class Cpt_A5_inkjet_collect_a4_new
                         list.stringLT(wktext, x + 11.6, y + 4.1, 12, 6, 0.4)
 
                     Case "2"
-                        list.stringLT("TEL." + BlankCheckValue(r.Item("company_tel"), TypeS.S_Char), x + 11.6, y + 2.7, 12, 2.2, 0.3)
-                        If BlankCheckValue(r.Item("company_zip"), TypeS.S_Char) = "" Then
+                        list.stringLT("TEL." + BlankCheckValue(r.Item("company_tel"), TypeS.Str), x + 11.6, y + 2.7, 12, 2.2, 0.3)
+                        If BlankCheckValue(r.Item("company_zip"), TypeS.Str) = "" Then
                             wktext = ""
                         Else
-                            wktext = "〒" & Mid(BlankCheckValue(r.Item("company_zip"), TypeS.S_Char), 1, 3) &
-                                    "-" & Mid(BlankCheckValue(r.Item("company_zip"), TypeS.S_Char), 4)
+                            wktext = "〒" & Mid(BlankCheckValue(r.Item("company_zip"), TypeS.Str), 1, 3) &
+                                    "-" & Mid(BlankCheckValue(r.Item("company_zip"), TypeS.Str), 4)
                         End If
                         list.stringLT(wktext, x + 14.4, y + 2.7, 12, 1.2, 0.3)
-                        wktext = BlankCheckValue(r.Item("company_add1"), TypeS.S_Char) + vbCrLf +
-                                BlankCheckValue(r.Item("company_add2"), TypeS.S_Char)
+                        wktext = BlankCheckValue(r.Item("company_add1"), TypeS.Str) + vbCrLf +
+                                BlankCheckValue(r.Item("company_add2"), TypeS.Str)
                         list.stringLT(wktext, x + 11.6, y + 3.0, 12, 6, 0.7)
-                        wktext = BlankCheckValue(r.Item("company_name"), TypeS.S_Char)
+                        wktext = BlankCheckValue(r.Item("company_name"), TypeS.Str)
                         list.stringLT(wktext, x + 11.6, y + 3.7, 11, 6, 0.4)
-                        wktext = BlankCheckValue(r.Item("daihyo_name"), TypeS.S_Char) + " "
+                        wktext = BlankCheckValue(r.Item("daihyo_name"), TypeS.Str) + " "
                         list.stringLT(wktext, x + 11.6, y + 4.1, 12, 6, 0.4)
                 End Select
             Else
-                list.stringLT("TEL." + BlankCheckValue(r.Item("irai_tel"), TypeS.S_Char), x + 11.6, y + 2.7, 12, 2.2, 0.3)
-                If BlankCheckValue(r.Item("irai_zip"), TypeS.S_Char) = "" Then
+                list.stringLT("TEL." + BlankCheckValue(r.Item("irai_tel"), TypeS.Str), x + 11.6, y + 2.7, 12, 2.2, 0.3)
+                If BlankCheckValue(r.Item("irai_zip"), TypeS.Str) = "" Then
                     wktext = ""
                 Else
-                    wktext = "〒" & Mid(BlankCheckValue(r.Item("irai_zip"), TypeS.S_Char), 1, 3) &
-                            "-" & Mid(BlankCheckValue(r.Item("irai_zip"), TypeS.S_Char), 4)
+                    wktext = "〒" & Mid(BlankCheckValue(r.Item("irai_zip"), TypeS.Str), 1, 3) &
+                            "-" & Mid(BlankCheckValue(r.Item("irai_zip"), TypeS.Str), 4)
                 End If
                 list.stringLT(wktext, x + 14.4, y + 2.7, 12, 1.2, 0.3)
-                wktext = BlankCheckValue(r.Item("irai_add1"), TypeS.S_Char) + vbCrLf +
-                        BlankCheckValue(r.Item("irai_add2"), TypeS.S_Char)
+                wktext = BlankCheckValue(r.Item("irai_add1"), TypeS.Str) + vbCrLf +
+                        BlankCheckValue(r.Item("irai_add2"), TypeS.Str)
                 list.stringLT(wktext, x + 11.6, y + 3.0, 12, 6, 0.7)
-                wktext = BlankCheckValue(r.Item("irai_name2"), TypeS.S_Char)
+                wktext = BlankCheckValue(r.Item("irai_name2"), TypeS.Str)
                 list.stringLT(wktext, x + 11.6, y + 3.7, 11, 6, 0.4)
-                wktext = BlankCheckValue(r.Item("irai_name"), TypeS.S_Char) + " "
-                Select Case BlankCheckValue(r.Item("irai_keisyo"), TypeS.S_Char)
+                wktext = BlankCheckValue(r.Item("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(r.Item("irai_keisyo"), TypeS.Str)
                     Case "001"
                         wktext = wktext & "様"
                     Case "002"
@@ -906,33 +906,33 @@ Public Class Cpt_A5_inkjet_collect_a4_new
             ' On the right-hand part each goods line has a fixed row. A line that is not printed
             ' leaves a gap instead of moving the others up.
             If r.Item("print_flg1").ToString() = "1" Then
-                wktext = BlankCheckValue(BlankCheckValue(r.Item("syohin_name1"), TypeS.S_Char) &
-                   IIf(BlankCheckValue(r.Item("Syohin_su1"), TypeS.S_Num) = 0, "", " × " & BlankCheckValue(r.Item("Syohin_su1"), TypeS.S_Num).ToString()), TypeS.S_Char)
+                wktext = BlankCheckValue(BlankCheckValue(r.Item("syohin_name1"), TypeS.Str) &
+                   IIf(BlankCheckValue(r.Item("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(r.Item("Syohin_su1"), TypeS.Num).ToString()), TypeS.Str)
                 list.stringLT(wktext, x + 11.6, y + 4.4, 8, 8, 0.5)
             End If
 
             wktext = ""
             If r.Item("print_flg2").ToString() = "1" Then
-                wktext = BlankCheckValue(BlankCheckValue(r.Item("syohin_name2"), TypeS.S_Char) &
-                   IIf(BlankCheckValue(r.Item("Syohin_su2"), TypeS.S_Num) = 0, "", " × " & BlankCheckValue(r.Item("Syohin_su2"), TypeS.S_Num).ToString()), TypeS.S_Char)
+                wktext = BlankCheckValue(BlankCheckValue(r.Item("syohin_name2"), TypeS.Str) &
+                   IIf(BlankCheckValue(r.Item("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(r.Item("Syohin_su2"), TypeS.Num).ToString()), TypeS.Str)
                 list.stringLT(wktext, x + 11.6, y + 4.7, 8, 8, 0.5)
             End If
 
             wktext = ""
             If r.Item("print_flg3").ToString() = "1" Then
-                wktext = BlankCheckValue(BlankCheckValue(r.Item("syohin_name3"), TypeS.S_Char) &
-                    IIf(BlankCheckValue(r.Item("Syohin_su3"), TypeS.S_Num) = 0, "", " × " & BlankCheckValue(r.Item("Syohin_su3"), TypeS.S_Num).ToString()), TypeS.S_Char)
+                wktext = BlankCheckValue(BlankCheckValue(r.Item("syohin_name3"), TypeS.Str) &
+                    IIf(BlankCheckValue(r.Item("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(r.Item("Syohin_su3"), TypeS.Num).ToString()), TypeS.Str)
                 list.stringLT(wktext, x + 11.6, y + 5.0, 8, 4, 0.3)
             End If
 
             wktext = ""
             If r.Item("tekiyo_print_kbn").ToString() = "1" Then
-                wktext = BlankCheckValue(r.Item("tekiyo"), TypeS.S_Char)
+                wktext = BlankCheckValue(r.Item("tekiyo"), TypeS.Str)
             End If
             ' noshi text is appended after a space even when tekiyo is not printed, so the text
             ' can start with a space.
             If r.Item("nosi_print_kbn").ToString() = "1" Then
-                wktext = wktext + " " + BlankCheckValue(r.Item("nosi"), TypeS.S_Char)
+                wktext = wktext + " " + BlankCheckValue(r.Item("nosi"), TypeS.Str)
 
             End If
             list.stringLT(wktext, x + 11.6, y + 5.3, 8, 5.6, 0.3)
@@ -954,9 +954,9 @@ Public Class Cpt_A5_inkjet_collect_a4_new
             End If
 
             If r.Item("ukedt_print_kbn").ToString() = "1" Then
-                list.stringLT(BlankCheckValue(r.Item("ukedt_yy"), TypeS.S_Char).ToString().PadLeft(4, " "c).Substring(2, 2) & "年", x + 18.4, y + 0.6, 8, 0.4, 0.3)
-                list.stringLT(BlankCheckValue(r.Item("ukedt_mm"), TypeS.S_Char).ToString().PadLeft(2, " "c) & "月", x + 19, y + 0.6, 8, 0.4, 0.3)
-                list.stringLT(BlankCheckValue(r.Item("ukedt_dd"), TypeS.S_Char).ToString().PadLeft(2, " "c) & "日", x + 19.55, y + 0.6, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(r.Item("ukedt_yy"), TypeS.Str).ToString().PadLeft(4, " "c).Substring(2, 2) & "年", x + 18.4, y + 0.6, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(r.Item("ukedt_mm"), TypeS.Str).ToString().PadLeft(2, " "c) & "月", x + 19, y + 0.6, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(r.Item("ukedt_dd"), TypeS.Str).ToString().PadLeft(2, " "c) & "日", x + 19.55, y + 0.6, 8, 0.4, 0.3)
             End If
 
             If r.Item("haitatu_print_kbn").ToString() = "1" AndAlso r.Item("kibo_dt").ToString() <> Nothing Then
@@ -1007,11 +1007,11 @@ Public Class Cpt_A5_inkjet_collect_a4_new
 
             Select Case r.Item("cool_kbn").ToString()
                 Case "1"
-                    If BlankCheckValue(r.Item("haso_print_kbn"), TypeS.S_Char).ToString() = "1" Then
+                    If BlankCheckValue(r.Item("haso_print_kbn"), TypeS.Str).ToString() = "1" Then
                     Else
                     End If
                 Case "2"
-                    If BlankCheckValue(r.Item("haso_print_kbn"), TypeS.S_Char).ToString() = "1" Then
+                    If BlankCheckValue(r.Item("haso_print_kbn"), TypeS.Str).ToString() = "1" Then
                     Else
                     End If
                 Case Else
@@ -1019,7 +1019,7 @@ Public Class Cpt_A5_inkjet_collect_a4_new
             End Select
 
             wktext = ""
-            wktext = BlankCheckValue(r.Item("lcd"), TypeS.S_Char)
+            wktext = BlankCheckValue(r.Item("lcd"), TypeS.Str)
             list.stringLT(wktext, x + 19.35, y + 3.85, 7, 1, 0.3)
             list.stringLT("0120-01-9625", x + 12.2, y + 5.65, 8, 2.2, 0.4)
 

@@ -234,22 +234,22 @@ Public Class Cpt_A5_inkjet_time_a4
                     For Each Dr As DataRow In ds_fix.Tables(0).Rows
                         ' Only overlay rows whose prtno is "239" are used; all other rows are
                         ' ignored.
-                        If BlankCheckValue(Dr("prtno"), TypeS.TypeString).ToString = "239" Then
+                        If BlankCheckValue(Dr("prtno"), TypeS.Str).ToString = "239" Then
                             Dim dt As String()
                             ' Array layout by index: 0 prtno, 1 x, 2 y, 3 x1, 4 y1, 5 wid, 6 heig,
                             ' 7 syurui, 8 moji, 9 mojisize. PrintPage reads fields by these
                             ' indexes, so the order must not change.
                             dt = Array.CreateInstance(GetType(String), 10)
-                            dt(0) = BlankCheckValue(Dr("prtno"), TypeS.TypeString).ToString
-                            dt(1) = BlankCheckValue(Dr("x"), TypeS.TypeString).ToString
-                            dt(2) = BlankCheckValue(Dr("y"), TypeS.TypeString).ToString
-                            dt(3) = BlankCheckValue(Dr("x1"), TypeS.TypeString).ToString
-                            dt(4) = BlankCheckValue(Dr("y1"), TypeS.TypeString).ToString
-                            dt(5) = BlankCheckValue(Dr("wid"), TypeS.TypeString).ToString
-                            dt(6) = BlankCheckValue(Dr("heig"), TypeS.TypeString).ToString
-                            dt(7) = BlankCheckValue(Dr("syurui"), TypeS.TypeString).ToString
-                            dt(8) = BlankCheckValue(Dr("moji"), TypeS.TypeString).ToString
-                            dt(9) = BlankCheckValue(Dr("mojisize"), TypeS.TypeString).ToString
+                            dt(0) = BlankCheckValue(Dr("prtno"), TypeS.Str).ToString
+                            dt(1) = BlankCheckValue(Dr("x"), TypeS.Str).ToString
+                            dt(2) = BlankCheckValue(Dr("y"), TypeS.Str).ToString
+                            dt(3) = BlankCheckValue(Dr("x1"), TypeS.Str).ToString
+                            dt(4) = BlankCheckValue(Dr("y1"), TypeS.Str).ToString
+                            dt(5) = BlankCheckValue(Dr("wid"), TypeS.Str).ToString
+                            dt(6) = BlankCheckValue(Dr("heig"), TypeS.Str).ToString
+                            dt(7) = BlankCheckValue(Dr("syurui"), TypeS.Str).ToString
+                            dt(8) = BlankCheckValue(Dr("moji"), TypeS.Str).ToString
+                            dt(9) = BlankCheckValue(Dr("mojisize"), TypeS.Str).ToString
                             fixprintdata.Add(dt)
                         End If
 
@@ -269,19 +269,19 @@ Public Class Cpt_A5_inkjet_time_a4
 
                     If ds_fix.Tables.Count > 0 Then
                         For Each Dr As DataRow In ds_fix.Tables(0).Rows
-                            If BlankCheckValue(Dr("prtno"), TypeS.TypeString).ToString = "239" Then
+                            If BlankCheckValue(Dr("prtno"), TypeS.Str).ToString = "239" Then
                                 Dim dt As String()
                                 dt = Array.CreateInstance(GetType(String), 10)
-                                dt(0) = BlankCheckValue(Dr("prtno"), TypeS.TypeString).ToString
-                                dt(1) = BlankCheckValue(Dr("x"), TypeS.TypeString).ToString
-                                dt(2) = BlankCheckValue(Dr("y"), TypeS.TypeString).ToString
-                                dt(3) = BlankCheckValue(Dr("x1"), TypeS.TypeString).ToString
-                                dt(4) = BlankCheckValue(Dr("y1"), TypeS.TypeString).ToString
-                                dt(5) = BlankCheckValue(Dr("wid"), TypeS.TypeString).ToString
-                                dt(6) = BlankCheckValue(Dr("heig"), TypeS.TypeString).ToString
-                                dt(7) = BlankCheckValue(Dr("syurui"), TypeS.TypeString).ToString
-                                dt(8) = BlankCheckValue(Dr("moji"), TypeS.TypeString).ToString
-                                dt(9) = BlankCheckValue(Dr("mojisize"), TypeS.TypeString).ToString
+                                dt(0) = BlankCheckValue(Dr("prtno"), TypeS.Str).ToString
+                                dt(1) = BlankCheckValue(Dr("x"), TypeS.Str).ToString
+                                dt(2) = BlankCheckValue(Dr("y"), TypeS.Str).ToString
+                                dt(3) = BlankCheckValue(Dr("x1"), TypeS.Str).ToString
+                                dt(4) = BlankCheckValue(Dr("y1"), TypeS.Str).ToString
+                                dt(5) = BlankCheckValue(Dr("wid"), TypeS.Str).ToString
+                                dt(6) = BlankCheckValue(Dr("heig"), TypeS.Str).ToString
+                                dt(7) = BlankCheckValue(Dr("syurui"), TypeS.Str).ToString
+                                dt(8) = BlankCheckValue(Dr("moji"), TypeS.Str).ToString
+                                dt(9) = BlankCheckValue(Dr("mojisize"), TypeS.Str).ToString
                                 fixprintdata.Add(dt)
                             End If
 
@@ -394,7 +394,7 @@ Public Class Cpt_A5_inkjet_time_a4
                     210, 148)
 
                 Dim s_siwake As String
-                If BlankCheckValue(It.Item("siwake_cd").ToString, TypeS.TypeString) = "" Then
+                If BlankCheckValue(It.Item("siwake_cd").ToString, TypeS.Str) = "" Then
                     s_siwake = ""
                 Else
                     ' Drop the first character of siwake_cd and keep the next six. The value must
@@ -443,39 +443,39 @@ Public Class Cpt_A5_inkjet_time_a4
 
                 '▼送り先TEL
                 mes = ""
-                lc_listdraw.stringLT("TEL." + BlankCheckValue(It.Item("todoke_tel"), TypeS.TypeString), _
+                lc_listdraw.stringLT("TEL." + BlankCheckValue(It.Item("todoke_tel"), TypeS.Str), _
                     curx_base_work + 1.6, cury_base_work + 1.2, 9.5, 3.5, 0.5)
 
                 '送り先郵便
-                If BlankCheckValue(It.Item("todoke_zip"), TypeS.TypeString) = "" Then
+                If BlankCheckValue(It.Item("todoke_zip"), TypeS.Str) = "" Then
                     mes = ""
                 Else
                     ' The postcode is split after three characters, e.g. "1234567" becomes
                     ' "〒123-4567". Mid tolerates shorter values, and an empty postcode prints
                     ' nothing.
-                    mes = "〒" & Mid(BlankCheckValue(It.Item("todoke_zip"), TypeS.TypeString), 1, 3) _
-                        & "-" & Mid(BlankCheckValue(It.Item("todoke_zip"), TypeS.TypeString), 4)
+                    mes = "〒" & Mid(BlankCheckValue(It.Item("todoke_zip"), TypeS.Str), 1, 3) _
+                        & "-" & Mid(BlankCheckValue(It.Item("todoke_zip"), TypeS.Str), 4)
                 End If
                 lc_listdraw.stringLT(mes, _
                     curx_base_work + 4.8, cury_base_work + 1.2, 9.5, 2, 0.5)
 
                 '▼送り先住所等
-                mes = BlankCheckValue(It.Item("todoke_add1"), TypeS.TypeString) + vbNewLine + BlankCheckValue(It.Item("todoke_add2"), TypeS.TypeString)
+                mes = BlankCheckValue(It.Item("todoke_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(It.Item("todoke_add2"), TypeS.Str)
 
                 lc_listdraw.stringLT(mes, _
                     curx_base_work + 1.6, cury_base_work + 1.6, 12, 5.5, 0.8)
 
                 '▼送り先会社
-                mes = BlankCheckValue(It.Item("todoke_name2"), TypeS.TypeString)
+                mes = BlankCheckValue(It.Item("todoke_name2"), TypeS.Str)
 
                 lc_listdraw.stringLT(mes, _
                     curx_base_work + 1.6, cury_base_work + 2.6, 11, 5.5, 0.5)
 
                 '▼送り先名前
-                mes = BlankCheckValue(It.Item("todoke_name"), TypeS.TypeString) + " "
+                mes = BlankCheckValue(It.Item("todoke_name"), TypeS.Str) + " "
 
                 '▼敬称求める
-                Select Case BlankCheckValue(It.Item("todoke_keisyo"), TypeS.TypeString)
+                Select Case BlankCheckValue(It.Item("todoke_keisyo"), TypeS.Str)
                     ' Honorific codes: 001 様, 002 御中, 003 先生. Any other code, including empty,
                     ' falls back to 様.
                     Case "001"
@@ -501,26 +501,26 @@ Public Class Cpt_A5_inkjet_time_a4
                 If It.Item("irai_id").ToString = It.Item("todoke_id").ToString Then
                     Select Case It.Item("irai_print_kbn").ToString
                         Case "1"
-                            lc_listdraw.stringLT(("TEL." + BlankCheckValue(It.Item("irai_tel"), TypeS.TypeString)), _
+                            lc_listdraw.stringLT(("TEL." + BlankCheckValue(It.Item("irai_tel"), TypeS.Str)), _
                                 curx_base_work + 1.6, cury_base_work + 3.75, 11, 2.2, 0.3)
                             '　郵便番号
-                            If BlankCheckValue(It.Item("irai_zip"), TypeS.TypeString) = "" Then
+                            If BlankCheckValue(It.Item("irai_zip"), TypeS.Str) = "" Then
                                 mes = ""
                             Else
-                                mes = "〒" & Mid(BlankCheckValue(It.Item("irai_zip"), TypeS.TypeString), 1, 3) _
-                                    & "-" & Mid(BlankCheckValue(It.Item("irai_zip"), TypeS.TypeString), 4)
+                                mes = "〒" & Mid(BlankCheckValue(It.Item("irai_zip"), TypeS.Str), 1, 3) _
+                                    & "-" & Mid(BlankCheckValue(It.Item("irai_zip"), TypeS.Str), 4)
                             End If
                             lc_listdraw.stringLT(mes, _
                                 curx_base_work + 5.1, cury_base_work + 3.75, 11, 1.2, 0.3)
                             '　依頼主―住所
 
-                            mes = BlankCheckValue(It.Item("irai_add1"), TypeS.TypeString)
+                            mes = BlankCheckValue(It.Item("irai_add1"), TypeS.Str)
 
-                            If BlankCheckValue(It.Item("irai_add2"), TypeS.TypeString).ToString <> "" Then
-                                mes = mes + vbNewLine + BlankCheckValue(It.Item("irai_add2"), TypeS.TypeString)
+                            If BlankCheckValue(It.Item("irai_add2"), TypeS.Str).ToString <> "" Then
+                                mes = mes + vbNewLine + BlankCheckValue(It.Item("irai_add2"), TypeS.Str)
                             End If
 
-                            If BlankCheckValue(It.Item("irai_name2"), TypeS.TypeString).ToString <> "" Then
+                            If BlankCheckValue(It.Item("irai_name2"), TypeS.Str).ToString <> "" Then
                                 lc_listdraw.stringLT(mes, _
                                     curx_base_work + 1.6, cury_base_work + 4.05, 11, 5, 0.6)
                             Else
@@ -529,14 +529,14 @@ Public Class Cpt_A5_inkjet_time_a4
                             End If
 
                             '２行目　依頼社名
-                            mes = BlankCheckValue(It.Item("irai_name2"), TypeS.TypeString)
+                            mes = BlankCheckValue(It.Item("irai_name2"), TypeS.Str)
                             lc_listdraw.stringLT(mes, _
                                 curx_base_work + 1.6, cury_base_work + 4.65, 11, 5, 0.3)
 
                             '３行目　依頼主
-                            mes = BlankCheckValue(It.Item("irai_name"), TypeS.TypeString) + " "
+                            mes = BlankCheckValue(It.Item("irai_name"), TypeS.Str) + " "
 
-                            Select Case BlankCheckValue(It.Item("irai_keisyo"), TypeS.TypeString)
+                            Select Case BlankCheckValue(It.Item("irai_keisyo"), TypeS.Str)
                                 Case "001"
                                     mes = mes & "様"
                                 Case "002"
@@ -547,7 +547,7 @@ Public Class Cpt_A5_inkjet_time_a4
                                     mes = mes & "様"
                             End Select
 
-                            If BlankCheckValue(It.Item("irai_name2"), TypeS.TypeString).ToString <> "" Then
+                            If BlankCheckValue(It.Item("irai_name2"), TypeS.Str).ToString <> "" Then
                                 lc_listdraw.stringLT(mes, _
                                     curx_base_work + 1.6, cury_base_work + 4.95, 11, 5, 0.5)
                             Else
@@ -558,26 +558,26 @@ Public Class Cpt_A5_inkjet_time_a4
                         ' The company branch gives daihyo_name no honorific, unlike the requester
                         ' and recipient names.
                         Case "2" '当社から
-                            lc_listdraw.stringLT(("TEL." + BlankCheckValue(It.Item("company_tel"), TypeS.TypeString)), _
+                            lc_listdraw.stringLT(("TEL." + BlankCheckValue(It.Item("company_tel"), TypeS.Str)), _
                                 curx_base_work + 1.6, cury_base_work + 3.75, 11, 2.2, 0.3)
                             '　郵便番号
-                            If BlankCheckValue(It.Item("company_zip"), TypeS.TypeString) = "" Then
+                            If BlankCheckValue(It.Item("company_zip"), TypeS.Str) = "" Then
                                 mes = ""
                             Else
-                                mes = "〒" & Mid(BlankCheckValue(It.Item("company_zip"), TypeS.TypeString), 1, 3) _
-                                    & "-" & Mid(BlankCheckValue(It.Item("company_zip"), TypeS.TypeString), 4)
+                                mes = "〒" & Mid(BlankCheckValue(It.Item("company_zip"), TypeS.Str), 1, 3) _
+                                    & "-" & Mid(BlankCheckValue(It.Item("company_zip"), TypeS.Str), 4)
                             End If
                             lc_listdraw.stringLT(mes, _
                                 curx_base_work + 5.1, cury_base_work + 3.75, 11, 1.2, 0.3)
                             '　依頼主―住所
 
-                            mes = BlankCheckValue(It.Item("company_add1"), TypeS.TypeString)
+                            mes = BlankCheckValue(It.Item("company_add1"), TypeS.Str)
 
-                            If BlankCheckValue(It.Item("company_add2"), TypeS.TypeString).ToString <> "" Then
-                                mes = mes + vbNewLine + BlankCheckValue(It.Item("company_add2"), TypeS.TypeString)
+                            If BlankCheckValue(It.Item("company_add2"), TypeS.Str).ToString <> "" Then
+                                mes = mes + vbNewLine + BlankCheckValue(It.Item("company_add2"), TypeS.Str)
                             End If
 
-                            If BlankCheckValue(It.Item("company_name"), TypeS.TypeString).ToString <> "" Then
+                            If BlankCheckValue(It.Item("company_name"), TypeS.Str).ToString <> "" Then
                                 lc_listdraw.stringLT(mes, _
                                     curx_base_work + 1.6, cury_base_work + 4.04, 11, 5, 0.6)
                             Else
@@ -586,14 +586,14 @@ Public Class Cpt_A5_inkjet_time_a4
                             End If
 
                             '２行目　依頼社名
-                            mes = BlankCheckValue(It.Item("company_name"), TypeS.TypeString)
+                            mes = BlankCheckValue(It.Item("company_name"), TypeS.Str)
                             lc_listdraw.stringLT(mes, _
                                 curx_base_work + 1.6, cury_base_work + 4.65, 11, 5, 0.3)
 
                             '３行目　依頼主
-                            mes = BlankCheckValue(It.Item("daihyo_name"), TypeS.TypeString) + " "
+                            mes = BlankCheckValue(It.Item("daihyo_name"), TypeS.Str) + " "
 
-                            If BlankCheckValue(It.Item("company_name"), TypeS.TypeString).ToString <> "" Then
+                            If BlankCheckValue(It.Item("company_name"), TypeS.Str).ToString <> "" Then
                                 lc_listdraw.stringLT(mes, _
                                     curx_base_work + 1.6, cury_base_work + 4.95, 11, 5, 0.5)
                             Else
@@ -603,26 +603,26 @@ Public Class Cpt_A5_inkjet_time_a4
 
                     End Select
                 Else
-                    lc_listdraw.stringLT(("TEL." + BlankCheckValue(It.Item("irai_tel"), TypeS.TypeString)), _
+                    lc_listdraw.stringLT(("TEL." + BlankCheckValue(It.Item("irai_tel"), TypeS.Str)), _
                         curx_base_work + 1.6, cury_base_work + 3.75, 11, 2.2, 0.3)
                     '　郵便番号
-                    If BlankCheckValue(It.Item("irai_zip"), TypeS.TypeString) = "" Then
+                    If BlankCheckValue(It.Item("irai_zip"), TypeS.Str) = "" Then
                         mes = ""
                     Else
-                        mes = "〒" & Mid(BlankCheckValue(It.Item("irai_zip"), TypeS.TypeString), 1, 3) _
-                            & "-" & Mid(BlankCheckValue(It.Item("irai_zip"), TypeS.TypeString), 4)
+                        mes = "〒" & Mid(BlankCheckValue(It.Item("irai_zip"), TypeS.Str), 1, 3) _
+                            & "-" & Mid(BlankCheckValue(It.Item("irai_zip"), TypeS.Str), 4)
                     End If
                     lc_listdraw.stringLT(mes, _
                         curx_base_work + 5.1, cury_base_work + 3.75, 11, 1.2, 0.3)
                     '　依頼主―住所
 
-                    mes = BlankCheckValue(It.Item("irai_add1"), TypeS.TypeString)
+                    mes = BlankCheckValue(It.Item("irai_add1"), TypeS.Str)
 
-                    If BlankCheckValue(It.Item("irai_add2"), TypeS.TypeString) <> "" Then
-                        mes = mes + vbNewLine + BlankCheckValue(It.Item("irai_add2"), TypeS.TypeString)
+                    If BlankCheckValue(It.Item("irai_add2"), TypeS.Str) <> "" Then
+                        mes = mes + vbNewLine + BlankCheckValue(It.Item("irai_add2"), TypeS.Str)
                     End If
 
-                    If BlankCheckValue(It.Item("irai_name2"), TypeS.TypeString).ToString <> "" Then
+                    If BlankCheckValue(It.Item("irai_name2"), TypeS.Str).ToString <> "" Then
                         lc_listdraw.stringLT(mes, _
                             curx_base_work + 1.6, cury_base_work + 4.05, 11, 5, 0.6)
                     Else
@@ -631,14 +631,14 @@ Public Class Cpt_A5_inkjet_time_a4
                     End If
 
                     '２行目　依頼社名
-                    mes = BlankCheckValue(It.Item("irai_name2"), TypeS.TypeString)
+                    mes = BlankCheckValue(It.Item("irai_name2"), TypeS.Str)
                     lc_listdraw.stringLT(mes, _
                         curx_base_work + 1.6, cury_base_work + 4.65, 11, 5, 0.3)
 
                     '３行目　依頼主
-                    mes = BlankCheckValue(It.Item("irai_name"), TypeS.TypeString) + " "
+                    mes = BlankCheckValue(It.Item("irai_name"), TypeS.Str) + " "
 
-                    Select Case BlankCheckValue(It.Item("irai_keisyo"), TypeS.TypeString)
+                    Select Case BlankCheckValue(It.Item("irai_keisyo"), TypeS.Str)
                         Case "001"
                             mes = mes & "様"
                         Case "002"
@@ -649,7 +649,7 @@ Public Class Cpt_A5_inkjet_time_a4
                             mes = mes & "様"
                     End Select
 
-                    If BlankCheckValue(It.Item("irai_name2"), TypeS.TypeString).ToString <> "" Then
+                    If BlankCheckValue(It.Item("irai_name2"), TypeS.Str).ToString <> "" Then
                         lc_listdraw.stringLT(mes, _
                             curx_base_work + 1.6, cury_base_work + 4.95, 11, 5, 0.5)
                     Else
@@ -666,7 +666,7 @@ Public Class Cpt_A5_inkjet_time_a4
                     ' It prints only when the flag is exactly "1". print_flg1 is not wrapped in
                     ' ISNULL in the query, so with no matching product master row it is NULL,
                     ' becomes "", and item 1 is skipped.
-                    mes = BlankCheckValue(BlankCheckValue(It.Item("syohin_name1"), TypeS.TypeString) & IIf(BlankCheckValue(It.Item("Syohin_su1"), TypeS.TypeNone) = 0, "", " × " & BlankCheckValue(It.Item("Syohin_su1"), TypeS.TypeNone).ToString), TypeS.TypeString)
+                    mes = BlankCheckValue(BlankCheckValue(It.Item("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(It.Item("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(It.Item("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                     lc_listdraw.stringLT(mes, _
                         curx_base_work + 1.6, cury_base_work + 5.4, 10, 4, 0.45)
                 End If
@@ -675,7 +675,7 @@ Public Class Cpt_A5_inkjet_time_a4
                 '-- 品名２--
                 mes = ""
                 If It.Item("print_flg2").ToString = "1" Then
-                    mes = BlankCheckValue(BlankCheckValue(It.Item("syohin_name2"), TypeS.TypeString) & IIf(BlankCheckValue(It.Item("Syohin_su2"), TypeS.TypeNone) = 0, "", " × " & BlankCheckValue(It.Item("Syohin_su2"), TypeS.TypeNone).ToString), TypeS.TypeString)
+                    mes = BlankCheckValue(BlankCheckValue(It.Item("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(It.Item("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(It.Item("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                     lc_listdraw.stringLT(mes, _
                         curx_base_work + 1.6, cury_base_work + 5.8, 10, 4, 0.45)
                 End If
@@ -683,7 +683,7 @@ Public Class Cpt_A5_inkjet_time_a4
                 '-- 品名３--
                 mes = ""
                 If It.Item("print_flg3").ToString = "1" Then
-                    mes = BlankCheckValue(BlankCheckValue(It.Item("syohin_name3"), TypeS.TypeString) & IIf(BlankCheckValue(It.Item("Syohin_su3"), TypeS.TypeNone) = 0, "", " × " & BlankCheckValue(It.Item("Syohin_su3"), TypeS.TypeNone).ToString), TypeS.TypeString)
+                    mes = BlankCheckValue(BlankCheckValue(It.Item("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(It.Item("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(It.Item("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                     lc_listdraw.stringLT(mes, _
                         curx_base_work + 1.6, cury_base_work + 6.2, 10, 4, 0.45)
                 End If
@@ -691,20 +691,20 @@ Public Class Cpt_A5_inkjet_time_a4
                 '-- 適用 --
                 mes = ""
                 If It.Item("tekiyo_print_kbn").ToString = "1" Then
-                    mes = BlankCheckValue(It.Item("tekiyo"), TypeS.TypeString)
+                    mes = BlankCheckValue(It.Item("tekiyo"), TypeS.Str)
                     lc_listdraw.stringLT(mes, _
                         curx_base_work + 1.6, cury_base_work + 6.7, 10, 2.6, 0.6)
                 End If
                 '-- のし --
                 mes = ""
                 If It.Item("nosi_print_kbn").ToString = "1" Then
-                    mes = BlankCheckValue(It.Item("nosi"), TypeS.TypeString)
+                    mes = BlankCheckValue(It.Item("nosi"), TypeS.Str)
                     lc_listdraw.stringLT(mes, _
                         curx_base_work + 1.6, cury_base_work + 7.2, 10, 2.6, 0.6)
                 End If
 
                 'お問い合わせ番号バーコード
-                Dim s_toiawase As String = BlankCheckValue(It.Item("toiawase"), TypeS.TypeString)
+                Dim s_toiawase As String = BlankCheckValue(It.Item("toiawase"), TypeS.Str)
                 If s_toiawase <> "" Then
                     ' The tracking number must be at least 12 characters for these Substring
                     ' calls. Example: "123456789012" prints as "1234-5678-9012".
@@ -740,13 +740,13 @@ Public Class Cpt_A5_inkjet_time_a4
 
 
                     '-- お買い上げ（年） --
-                    lc_listdraw.stringLT(BlankCheckValue(It.Item("ukedt_yy"), TypeS.TypeString).ToString.PadLeft(4, " "c).Substring(2, 2) & "年", _
+                    lc_listdraw.stringLT(BlankCheckValue(It.Item("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2) & "年", _
                                          curx_base_work + 8.4, cury_base_work + 1.55, 8, 0.4, 0.3)
                     '-- お買い上げ（月） --
-                    lc_listdraw.stringLT(BlankCheckValue(It.Item("ukedt_mm"), TypeS.TypeString).ToString.PadLeft(2, " "c) & "月", _
+                    lc_listdraw.stringLT(BlankCheckValue(It.Item("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c) & "月", _
                                          curx_base_work + 9.1, cury_base_work + 1.55, 8, 0.4, 0.3)
                     '-- お買い上げ（日） --
-                    lc_listdraw.stringLT(BlankCheckValue(It.Item("ukedt_dd"), TypeS.TypeString).ToString.PadLeft(2, " "c) & "日", _
+                    lc_listdraw.stringLT(BlankCheckValue(It.Item("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c) & "日", _
                                          curx_base_work + 9.8, cury_base_work + 1.55, 8, 0.4, 0.3)
                 End If
 
@@ -836,7 +836,7 @@ Public Class Cpt_A5_inkjet_time_a4
                 '-- LCD --
                 mes = ""
 
-                mes = BlankCheckValue(It.Item("lcd"), TypeS.TypeString)
+                mes = BlankCheckValue(It.Item("lcd"), TypeS.Str)
 
                 lc_listdraw.stringLT(mes, _
                     curx_base_work + 2.2, cury_base_work + 8.5, 7, 1.05, 0.3)
@@ -853,16 +853,16 @@ Public Class Cpt_A5_inkjet_time_a4
                     curx_base_work + 1.3, cury_base_work + 8.2, 6.75, 3.7, 0.4)
 
                 ' The right half repeats the recipient, sender and items at x offsets from 11.7.
-                lc_listdraw.stringLC("TEL." + BlankCheckValue(It.Item("todoke_tel"), TypeS.TypeString), _
+                lc_listdraw.stringLC("TEL." + BlankCheckValue(It.Item("todoke_tel"), TypeS.Str), _
                     curx_base_work + 11.7, cury_base_work + 0.05, 9.5, 6.5, 0.5)
 
                 '-----------------------
                 mes = ""
-                If BlankCheckValue(It.Item("todoke_zip"), TypeS.TypeString) = "" Then
+                If BlankCheckValue(It.Item("todoke_zip"), TypeS.Str) = "" Then
                     mes = ""
                 Else
-                    mes = "〒" & Mid(BlankCheckValue(It.Item("todoke_zip"), TypeS.TypeString), 1, 3) _
-                        & "-" & Mid(BlankCheckValue(It.Item("todoke_zip"), TypeS.TypeString), 4)
+                    mes = "〒" & Mid(BlankCheckValue(It.Item("todoke_zip"), TypeS.Str), 1, 3) _
+                        & "-" & Mid(BlankCheckValue(It.Item("todoke_zip"), TypeS.Str), 4)
                 End If
                 lc_listdraw.stringLC(mes, _
                     curx_base_work + 14.9, cury_base_work + 0.05, 9.5, 6.5, 0.5)
@@ -872,8 +872,8 @@ Public Class Cpt_A5_inkjet_time_a4
                 '---------------------------------------------------------------------
                 mes = ""
 
-                mes = BlankCheckValue(It.Item("todoke_add1"), TypeS.TypeString) + vbNewLine +
-                    BlankCheckValue(It.Item("todoke_add2"), TypeS.TypeString)
+                mes = BlankCheckValue(It.Item("todoke_add1"), TypeS.Str) + vbNewLine +
+                    BlankCheckValue(It.Item("todoke_add2"), TypeS.Str)
 
                 lc_listdraw.stringLT(mes, _
                     curx_base_work + 11.7, cury_base_work + 0.55, 12, 5, 1.1)
@@ -883,7 +883,7 @@ Public Class Cpt_A5_inkjet_time_a4
                 '---------------------------------------------------------------------
                 mes = ""
 
-                mes = BlankCheckValue(It.Item("todoke_name2"), TypeS.TypeString)
+                mes = BlankCheckValue(It.Item("todoke_name2"), TypeS.Str)
 
                 lc_listdraw.stringLT(mes, _
                     curx_base_work + 11.7, cury_base_work + 1.6, 11, 6.5, 0.5)
@@ -892,9 +892,9 @@ Public Class Cpt_A5_inkjet_time_a4
                 '                  送り先 様名前
                 '---------------------------------------------------------------------
                 mes = ""
-                mes = BlankCheckValue(It.Item("todoke_name"), TypeS.TypeString) + " "
+                mes = BlankCheckValue(It.Item("todoke_name"), TypeS.Str) + " "
 
-                Select Case BlankCheckValue(It.Item("todoke_keisyo"), TypeS.TypeString)
+                Select Case BlankCheckValue(It.Item("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         mes = mes & "様"
                     Case "002"
@@ -919,28 +919,28 @@ Public Class Cpt_A5_inkjet_time_a4
                     Select Case It.Item("irai_print_kbn").ToString
                         Case "1"
 
-                            lc_listdraw.stringLT(("TEL." + BlankCheckValue(It.Item("irai_tel"), TypeS.TypeString)), _
+                            lc_listdraw.stringLT(("TEL." + BlankCheckValue(It.Item("irai_tel"), TypeS.Str)), _
                                curx_base_work + 11.7, cury_base_work + 2.65, 12, 2.2, 0.3)
                             '　郵便番号
-                            If BlankCheckValue(It.Item("irai_zip"), TypeS.TypeString) = "" Then
+                            If BlankCheckValue(It.Item("irai_zip"), TypeS.Str) = "" Then
                                 mes = ""
                             Else
-                                mes = "〒" & Mid(BlankCheckValue(It.Item("irai_zip"), TypeS.TypeString), 1, 3) _
-                                    & "-" & Mid(BlankCheckValue(It.Item("irai_zip"), TypeS.TypeString), 4)
+                                mes = "〒" & Mid(BlankCheckValue(It.Item("irai_zip"), TypeS.Str), 1, 3) _
+                                    & "-" & Mid(BlankCheckValue(It.Item("irai_zip"), TypeS.Str), 4)
                             End If
 
                             lc_listdraw.stringLT(mes, _
                                 curx_base_work + 14.5, cury_base_work + 2.65, 12, 1.2, 0.3)
                             '　依頼主―住所
 
-                            mes = BlankCheckValue(It.Item("irai_add1"), TypeS.TypeString)
+                            mes = BlankCheckValue(It.Item("irai_add1"), TypeS.Str)
 
-                            If BlankCheckValue(It.Item("irai_add2"), TypeS.TypeString).ToString <> "" Then
-                                mes = mes + vbNewLine + BlankCheckValue(It.Item("irai_add2"), TypeS.TypeString)
+                            If BlankCheckValue(It.Item("irai_add2"), TypeS.Str).ToString <> "" Then
+                                mes = mes + vbNewLine + BlankCheckValue(It.Item("irai_add2"), TypeS.Str)
 
                             End If
 
-                            If BlankCheckValue(It.Item("irai_name2"), TypeS.TypeString).ToString <> "" Then
+                            If BlankCheckValue(It.Item("irai_name2"), TypeS.Str).ToString <> "" Then
                                 lc_listdraw.stringLT(mes, _
                                     curx_base_work + 11.7, cury_base_work + 2.95, 10, 6, 0.7)
                             Else
@@ -949,16 +949,16 @@ Public Class Cpt_A5_inkjet_time_a4
                             End If
 
                             '２行目　依頼社名
-                            mes = BlankCheckValue(It.Item("irai_name2"), TypeS.TypeString)
+                            mes = BlankCheckValue(It.Item("irai_name2"), TypeS.Str)
 
                             lc_listdraw.stringLT(mes, _
                                curx_base_work + 11.7, cury_base_work + 3.65, 11, 6, 0.4)
 
 
                             '３行目　依頼主
-                            mes = BlankCheckValue(It.Item("irai_name"), TypeS.TypeString) + " "
+                            mes = BlankCheckValue(It.Item("irai_name"), TypeS.Str) + " "
 
-                            Select Case BlankCheckValue(It.Item("irai_keisyo"), TypeS.TypeString)
+                            Select Case BlankCheckValue(It.Item("irai_keisyo"), TypeS.Str)
                                 Case "001"
                                     mes = mes & "様"
                                 Case "002"
@@ -972,28 +972,28 @@ Public Class Cpt_A5_inkjet_time_a4
                             lc_listdraw.stringLT(mes, _
                                curx_base_work + 11.7, cury_base_work + 4.0, 11, 6, 0.4)
                         Case "2" '当社から
-                            lc_listdraw.stringLT(("TEL." + BlankCheckValue(It.Item("company_tel"), TypeS.TypeString)), _
+                            lc_listdraw.stringLT(("TEL." + BlankCheckValue(It.Item("company_tel"), TypeS.Str)), _
                                                            curx_base_work + 11.7, cury_base_work + 2.65, 12, 2.2, 0.3)
                             '　郵便番号
-                            If BlankCheckValue(It.Item("company_zip"), TypeS.TypeString) = "" Then
+                            If BlankCheckValue(It.Item("company_zip"), TypeS.Str) = "" Then
                                 mes = ""
                             Else
-                                mes = "〒" & Mid(BlankCheckValue(It.Item("company_zip"), TypeS.TypeString), 1, 3) _
-                                    & "-" & Mid(BlankCheckValue(It.Item("company_zip"), TypeS.TypeString), 4)
+                                mes = "〒" & Mid(BlankCheckValue(It.Item("company_zip"), TypeS.Str), 1, 3) _
+                                    & "-" & Mid(BlankCheckValue(It.Item("company_zip"), TypeS.Str), 4)
                             End If
 
                             lc_listdraw.stringLT(mes, _
                                 curx_base_work + 14.5, cury_base_work + 2.65, 12, 1.2, 0.3)
                             '　依頼主―住所
 
-                            mes = BlankCheckValue(It.Item("company_add1"), TypeS.TypeString)
+                            mes = BlankCheckValue(It.Item("company_add1"), TypeS.Str)
 
-                            If BlankCheckValue(It.Item("company_add2"), TypeS.TypeString).ToString <> "" Then
-                                mes = mes + vbNewLine + BlankCheckValue(It.Item("company_add2"), TypeS.TypeString)
+                            If BlankCheckValue(It.Item("company_add2"), TypeS.Str).ToString <> "" Then
+                                mes = mes + vbNewLine + BlankCheckValue(It.Item("company_add2"), TypeS.Str)
 
                             End If
 
-                            If BlankCheckValue(It.Item("company_name"), TypeS.TypeString).ToString <> "" Then
+                            If BlankCheckValue(It.Item("company_name"), TypeS.Str).ToString <> "" Then
                                 lc_listdraw.stringLT(mes, _
                                     curx_base_work + 11.7, cury_base_work + 2.95, 10, 6, 0.7)
                             Else
@@ -1002,14 +1002,14 @@ Public Class Cpt_A5_inkjet_time_a4
                             End If
 
                             '２行目　依頼社名
-                            mes = BlankCheckValue(It.Item("company_name"), TypeS.TypeString)
+                            mes = BlankCheckValue(It.Item("company_name"), TypeS.Str)
 
                             lc_listdraw.stringLT(mes, _
                                curx_base_work + 11.7, cury_base_work + 3.65, 11, 6, 0.4)
 
 
                             '３行目　依頼主
-                            mes = BlankCheckValue(It.Item("daihyo_name"), TypeS.TypeString) + " "
+                            mes = BlankCheckValue(It.Item("daihyo_name"), TypeS.Str) + " "
 
                             lc_listdraw.stringLT(mes, _
                                curx_base_work + 11.7, cury_base_work + 4.0, 11, 6, 0.4)
@@ -1017,28 +1017,28 @@ Public Class Cpt_A5_inkjet_time_a4
                     End Select
                 Else
 
-                    lc_listdraw.stringLT(("TEL." + BlankCheckValue(It.Item("irai_tel"), TypeS.TypeString)), _
+                    lc_listdraw.stringLT(("TEL." + BlankCheckValue(It.Item("irai_tel"), TypeS.Str)), _
                         curx_base_work + 11.7, cury_base_work + 2.65, 12, 2.2, 0.3)
                     '　郵便番号
-                    If BlankCheckValue(It.Item("irai_zip"), TypeS.TypeString) = "" Then
+                    If BlankCheckValue(It.Item("irai_zip"), TypeS.Str) = "" Then
                         mes = ""
                     Else
-                        mes = "〒" & Mid(BlankCheckValue(It.Item("irai_zip"), TypeS.TypeString), 1, 3) _
-                            & "-" & Mid(BlankCheckValue(It.Item("irai_zip"), TypeS.TypeString), 4)
+                        mes = "〒" & Mid(BlankCheckValue(It.Item("irai_zip"), TypeS.Str), 1, 3) _
+                            & "-" & Mid(BlankCheckValue(It.Item("irai_zip"), TypeS.Str), 4)
                     End If
 
                     lc_listdraw.stringLT(mes, _
                         curx_base_work + 14.5, cury_base_work + 2.65, 12, 1.2, 0.3)
                     '　依頼主―住所
 
-                    mes = BlankCheckValue(It.Item("irai_add1"), TypeS.TypeString)
+                    mes = BlankCheckValue(It.Item("irai_add1"), TypeS.Str)
 
-                    If BlankCheckValue(It.Item("irai_add2"), TypeS.TypeString).ToString <> "" Then
-                        mes = mes + vbNewLine + BlankCheckValue(It.Item("irai_add2"), TypeS.TypeString)
+                    If BlankCheckValue(It.Item("irai_add2"), TypeS.Str).ToString <> "" Then
+                        mes = mes + vbNewLine + BlankCheckValue(It.Item("irai_add2"), TypeS.Str)
 
                     End If
 
-                    If BlankCheckValue(It.Item("irai_name2"), TypeS.TypeString).ToString <> "" Then
+                    If BlankCheckValue(It.Item("irai_name2"), TypeS.Str).ToString <> "" Then
                         lc_listdraw.stringLT(mes, _
                                                curx_base_work + 11.7, cury_base_work + 2.95, 10, 6, 0.7)
                     Else
@@ -1047,15 +1047,15 @@ Public Class Cpt_A5_inkjet_time_a4
                     End If
 
                     '２行目　依頼社名
-                    mes = BlankCheckValue(It.Item("irai_name2"), TypeS.TypeString)
+                    mes = BlankCheckValue(It.Item("irai_name2"), TypeS.Str)
 
                     lc_listdraw.stringLT(mes, _
                        curx_base_work + 11.7, cury_base_work + 3.65, 11, 6, 0.4)
 
                     '３行目　依頼主
-                    mes = BlankCheckValue(It.Item("irai_name"), TypeS.TypeString) + " "
+                    mes = BlankCheckValue(It.Item("irai_name"), TypeS.Str) + " "
 
-                    Select Case BlankCheckValue(It.Item("irai_keisyo"), TypeS.TypeString)
+                    Select Case BlankCheckValue(It.Item("irai_keisyo"), TypeS.Str)
                         Case "001"
                             mes = mes & "様"
                         Case "002"
@@ -1073,14 +1073,14 @@ Public Class Cpt_A5_inkjet_time_a4
 
                 mes = ""
                 If It.Item("print_flg1").ToString = "1" Then
-                    mes = BlankCheckValue(BlankCheckValue(It.Item("syohin_name1"), TypeS.TypeString) & IIf(BlankCheckValue(It.Item("Syohin_su1"), TypeS.TypeNone) = 0, "", " × " & BlankCheckValue(It.Item("Syohin_su1"), TypeS.TypeNone).ToString), TypeS.TypeString)
+                    mes = BlankCheckValue(BlankCheckValue(It.Item("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(It.Item("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(It.Item("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                     lc_listdraw.stringLT(mes, _
                         curx_base_work + 11.7, cury_base_work + 4.4, 8, 5.6, 0.3)
                 End If
 
                 mes = ""
                 If It.Item("print_flg2").ToString = "1" Then
-                    mes = BlankCheckValue(BlankCheckValue(It.Item("syohin_name2"), TypeS.TypeString) & IIf(BlankCheckValue(It.Item("Syohin_su2"), TypeS.TypeNone) = 0, "", " × " & BlankCheckValue(It.Item("Syohin_su2"), TypeS.TypeNone).ToString), TypeS.TypeString)
+                    mes = BlankCheckValue(BlankCheckValue(It.Item("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(It.Item("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(It.Item("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
 
                     lc_listdraw.stringLT(mes, _
                                          curx_base_work + 11.7, cury_base_work + 4.7, 8, 5.6, 0.3)
@@ -1090,7 +1090,7 @@ Public Class Cpt_A5_inkjet_time_a4
                 mes = ""
                 If It.Item("print_flg3").ToString = "1" Then
 
-                    mes = BlankCheckValue(BlankCheckValue(It.Item("syohin_name3"), TypeS.TypeString) & IIf(BlankCheckValue(It.Item("Syohin_su3"), TypeS.TypeNone) = 0, "", " × " & BlankCheckValue(It.Item("Syohin_su3"), TypeS.TypeNone).ToString), TypeS.TypeString)
+                    mes = BlankCheckValue(BlankCheckValue(It.Item("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(It.Item("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(It.Item("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
 
                     lc_listdraw.stringLT(mes, _
                                          curx_base_work + 11.7, cury_base_work + 5.0, 8, 5.6, 0.3)
@@ -1112,14 +1112,14 @@ Public Class Cpt_A5_inkjet_time_a4
                 mes = ""
                 If It.Item("tekiyo_print_kbn").ToString = "1" Then
 
-                    mes = BlankCheckValue(It.Item("tekiyo"), TypeS.TypeString)
+                    mes = BlankCheckValue(It.Item("tekiyo"), TypeS.Str)
                 End If
 
                 If It.Item("nosi_print_kbn").ToString = "1" Then
 
                     ' Note text and tekiyo share one line on the right half. When only the note is
                     ' printed, the line starts with a space.
-                    mes = mes + " " + BlankCheckValue(It.Item("nosi"), TypeS.TypeString)
+                    mes = mes + " " + BlankCheckValue(It.Item("nosi"), TypeS.Str)
                 End If
 
                 lc_listdraw.stringLT(mes, _
@@ -1157,13 +1157,13 @@ Public Class Cpt_A5_inkjet_time_a4
 
 
                     '-- お買い上げ（年） --
-                    lc_listdraw.stringLT(BlankCheckValue(It.Item("ukedt_yy"), TypeS.TypeString).ToString.PadLeft(4, " "c).Substring(2, 2) & "年", _
+                    lc_listdraw.stringLT(BlankCheckValue(It.Item("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2) & "年", _
                                          curx_base_work + 18.5, cury_base_work + 0.55, 8, 0.4, 0.3)
                     '-- お買い上げ（月） --
-                    lc_listdraw.stringLT(BlankCheckValue(It.Item("ukedt_mm"), TypeS.TypeString).ToString.PadLeft(2, " "c) & "月", _
+                    lc_listdraw.stringLT(BlankCheckValue(It.Item("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c) & "月", _
                                          curx_base_work + 19.1, cury_base_work + 0.55, 8, 0.4, 0.3)
                     '-- お買い上げ（日） --
-                    lc_listdraw.stringLT(BlankCheckValue(It.Item("ukedt_dd"), TypeS.TypeString).ToString.PadLeft(2, " "c) & "日", _
+                    lc_listdraw.stringLT(BlankCheckValue(It.Item("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c) & "日", _
                                          curx_base_work + 19.65, cury_base_work + 0.55, 8, 0.4, 0.3)
                 End If
 
@@ -1240,7 +1240,7 @@ Public Class Cpt_A5_inkjet_time_a4
                 '-- LCDを出力する　--
                 mes = ""
 
-                mes = BlankCheckValue(It.Item("lcd"), TypeS.TypeString)
+                mes = BlankCheckValue(It.Item("lcd"), TypeS.Str)
 
                 lc_listdraw.stringLT(mes, _
                             curx_base_work + 19.35, cury_base_work + 3.8, 7, 1, 0.3)

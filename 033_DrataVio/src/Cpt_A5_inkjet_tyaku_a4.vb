@@ -277,21 +277,21 @@ Public Class Cpt_A5_inkjet_tyaku_a4
                 If fdata.Tables.Count > 0 Then
                     For Each r As DataRow In fdata.Tables(0).Rows
                         ' Only entries with prtno "244" are kept.
-                        If BlankCheckValue(r("prtno"), cmn.cmnModule.TypeS.TypeString).ToString() = "244" Then
+                        If BlankCheckValue(r("prtno"), cmn.cmnModule.TypeS.Str).ToString() = "244" Then
                             Dim w_data() As String
                             ' Index order must match what pd_PrintPage reads: 1–4 are coordinates,
                             ' 5–6 are wid and heig, 7 is the kind, 8 the text and 9 the font size.
                             w_data = Array.CreateInstance(GetType(String), 10)
-                            w_data(0) = BlankCheckValue(r("prtno"), cmn.cmnModule.TypeS.TypeString).ToString()
-                            w_data(1) = BlankCheckValue(r("x"), cmn.cmnModule.TypeS.TypeString).ToString()
-                            w_data(2) = BlankCheckValue(r("y"), cmn.cmnModule.TypeS.TypeString).ToString()
-                            w_data(3) = BlankCheckValue(r("x1"), cmn.cmnModule.TypeS.TypeString).ToString()
-                            w_data(4) = BlankCheckValue(r("y1"), cmn.cmnModule.TypeS.TypeString).ToString()
-                            w_data(5) = BlankCheckValue(r("wid"), cmn.cmnModule.TypeS.TypeString).ToString()
-                            w_data(6) = BlankCheckValue(r("heig"), cmn.cmnModule.TypeS.TypeString).ToString()
-                            w_data(7) = BlankCheckValue(r("syurui"), cmn.cmnModule.TypeS.TypeString).ToString()
-                            w_data(8) = BlankCheckValue(r("moji"), cmn.cmnModule.TypeS.TypeString).ToString()
-                            w_data(9) = BlankCheckValue(r("mojisize"), cmn.cmnModule.TypeS.TypeString).ToString()
+                            w_data(0) = BlankCheckValue(r("prtno"), cmn.cmnModule.TypeS.Str).ToString()
+                            w_data(1) = BlankCheckValue(r("x"), cmn.cmnModule.TypeS.Str).ToString()
+                            w_data(2) = BlankCheckValue(r("y"), cmn.cmnModule.TypeS.Str).ToString()
+                            w_data(3) = BlankCheckValue(r("x1"), cmn.cmnModule.TypeS.Str).ToString()
+                            w_data(4) = BlankCheckValue(r("y1"), cmn.cmnModule.TypeS.Str).ToString()
+                            w_data(5) = BlankCheckValue(r("wid"), cmn.cmnModule.TypeS.Str).ToString()
+                            w_data(6) = BlankCheckValue(r("heig"), cmn.cmnModule.TypeS.Str).ToString()
+                            w_data(7) = BlankCheckValue(r("syurui"), cmn.cmnModule.TypeS.Str).ToString()
+                            w_data(8) = BlankCheckValue(r("moji"), cmn.cmnModule.TypeS.Str).ToString()
+                            w_data(9) = BlankCheckValue(r("mojisize"), cmn.cmnModule.TypeS.Str).ToString()
 
                             fixprintdata.Add(w_data)
                         End If
@@ -311,19 +311,19 @@ Public Class Cpt_A5_inkjet_tyaku_a4
 
                     If fdata.Tables.Count > 0 Then
                         For Each r As DataRow In fdata.Tables(0).Rows
-                            If BlankCheckValue(r("prtno"), cmn.cmnModule.TypeS.TypeString).ToString() = "244" Then
+                            If BlankCheckValue(r("prtno"), cmn.cmnModule.TypeS.Str).ToString() = "244" Then
                                 Dim w_data() As String
                                 w_data = Array.CreateInstance(GetType(String), 10)
-                                w_data(0) = BlankCheckValue(r("prtno"), cmn.cmnModule.TypeS.TypeString).ToString()
-                                w_data(1) = BlankCheckValue(r("x"), cmn.cmnModule.TypeS.TypeString).ToString()
-                                w_data(2) = BlankCheckValue(r("y"), cmn.cmnModule.TypeS.TypeString).ToString()
-                                w_data(3) = BlankCheckValue(r("x1"), cmn.cmnModule.TypeS.TypeString).ToString()
-                                w_data(4) = BlankCheckValue(r("y1"), cmn.cmnModule.TypeS.TypeString).ToString()
-                                w_data(5) = BlankCheckValue(r("wid"), cmn.cmnModule.TypeS.TypeString).ToString()
-                                w_data(6) = BlankCheckValue(r("heig"), cmn.cmnModule.TypeS.TypeString).ToString()
-                                w_data(7) = BlankCheckValue(r("syurui"), cmn.cmnModule.TypeS.TypeString).ToString()
-                                w_data(8) = BlankCheckValue(r("moji"), cmn.cmnModule.TypeS.TypeString).ToString()
-                                w_data(9) = BlankCheckValue(r("mojisize"), cmn.cmnModule.TypeS.TypeString).ToString()
+                                w_data(0) = BlankCheckValue(r("prtno"), cmn.cmnModule.TypeS.Str).ToString()
+                                w_data(1) = BlankCheckValue(r("x"), cmn.cmnModule.TypeS.Str).ToString()
+                                w_data(2) = BlankCheckValue(r("y"), cmn.cmnModule.TypeS.Str).ToString()
+                                w_data(3) = BlankCheckValue(r("x1"), cmn.cmnModule.TypeS.Str).ToString()
+                                w_data(4) = BlankCheckValue(r("y1"), cmn.cmnModule.TypeS.Str).ToString()
+                                w_data(5) = BlankCheckValue(r("wid"), cmn.cmnModule.TypeS.Str).ToString()
+                                w_data(6) = BlankCheckValue(r("heig"), cmn.cmnModule.TypeS.Str).ToString()
+                                w_data(7) = BlankCheckValue(r("syurui"), cmn.cmnModule.TypeS.Str).ToString()
+                                w_data(8) = BlankCheckValue(r("moji"), cmn.cmnModule.TypeS.Str).ToString()
+                                w_data(9) = BlankCheckValue(r("mojisize"), cmn.cmnModule.TypeS.Str).ToString()
 
                                 fixprintdata.Add(w_data)
                             End If
@@ -436,7 +436,7 @@ Public Class Cpt_A5_inkjet_tyaku_a4
                 Dim wsiwake_cd As String
 
                 '仕分けコード
-                If BlankCheckValue(r("siwake_cd").ToString(), cmn.cmnModule.TypeS.TypeString) = "" Then
+                If BlankCheckValue(r("siwake_cd").ToString(), cmn.cmnModule.TypeS.Str) = "" Then
                     wsiwake_cd = ""
                 Else
                     ' Drops the first character and keeps the next six, so a non-blank code must
@@ -498,7 +498,7 @@ Public Class Cpt_A5_inkjet_tyaku_a4
 
 
                 '郵便番号
-                If BlankCheckValue(r("todoke_zip"), cmn.cmnModule.TypeS.TypeString) = "" Then
+                If BlankCheckValue(r("todoke_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                     astring = ""
                 Else
                     ' Example: "1234567" prints as "〒123-4567". Mid does not throw on a short
@@ -557,7 +557,7 @@ Public Class Cpt_A5_inkjet_tyaku_a4
                                 c_ld.stringLT("TEL." + BlankCheckValue(r("irai_tel")), wstartx + 1 + 10, wstarty + 4.2 + 7.4, 11, 2.2, 0.2)
 
                                 '郵便番号
-                                If BlankCheckValue(r("irai_zip"), cmn.cmnModule.TypeS.TypeString) = "" Then
+                                If BlankCheckValue(r("irai_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                                     astring = ""
                                 Else
                                     astring = "〒" & Mid(BlankCheckValue(r("irai_zip")), 1, 3) & "-" & Mid(BlankCheckValue(r("irai_zip")), 4)
@@ -611,7 +611,7 @@ Public Class Cpt_A5_inkjet_tyaku_a4
                                 c_ld.stringLT("TEL." + BlankCheckValue(r("company_tel")), wstartx + 1 + 10, wstarty + 4.2 + 7.4, 11, 2.2, 0.2)
 
                                 '郵便番号
-                                If BlankCheckValue(r("company_zip"), cmn.cmnModule.TypeS.TypeString) = "" Then
+                                If BlankCheckValue(r("company_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                                     astring = ""
                                 Else
                                     astring = "〒" & Mid(BlankCheckValue(r("company_zip")), 1, 3) & "-" & Mid(BlankCheckValue(r("company_zip")), 4)
@@ -659,7 +659,7 @@ Public Class Cpt_A5_inkjet_tyaku_a4
                         c_ld.stringLT("TEL." + BlankCheckValue(r("irai_tel")), wstartx + 1 + 10, wstarty + 4.2 + 7.4, 11, 2.2, 0.2)
 
                         '郵便番号
-                        If BlankCheckValue(r("irai_zip"), cmn.cmnModule.TypeS.TypeString) = "" Then
+                        If BlankCheckValue(r("irai_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                             astring = ""
                         Else
                             astring = "〒" & Mid(BlankCheckValue(r("irai_zip")), 1, 3) & "-" & Mid(BlankCheckValue(r("irai_zip")), 4)
@@ -713,7 +713,7 @@ Public Class Cpt_A5_inkjet_tyaku_a4
                 ' Only products whose print_flgN is "1" are listed. A non-zero quantity is added
                 ' after the name. Example: name "Tea" with quantity 3 gives "Tea × 3".
                 If r("print_flg1").ToString() = "1" Then
-                    astring = BlankCheckValue(BlankCheckValue(r("syohin_name1")) & IIf(BlankCheckValue(r("Syohin_su1"), cmn.cmnModule.TypeS.TypeInt) = 0, "", " × " & BlankCheckValue(r("Syohin_su1"), cmn.cmnModule.TypeS.TypeInt).ToString()))
+                    astring = BlankCheckValue(BlankCheckValue(r("syohin_name1")) & IIf(BlankCheckValue(r("Syohin_su1"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(r("Syohin_su1"), cmn.cmnModule.TypeS.Num).ToString()))
                 End If
                 If r("print_flg2").ToString() = "1" Then
                     ' A line break is added only when earlier text exists, so the list never
@@ -722,14 +722,14 @@ Public Class Cpt_A5_inkjet_tyaku_a4
                         astring = astring & vbCrLf
 
                     End If
-                    astring = astring + BlankCheckValue(BlankCheckValue(r("syohin_name2")) & IIf(BlankCheckValue(r("Syohin_su2"), cmn.cmnModule.TypeS.TypeInt) = 0, "", " × " & BlankCheckValue(r("Syohin_su2"), cmn.cmnModule.TypeS.TypeInt).ToString()))
+                    astring = astring + BlankCheckValue(BlankCheckValue(r("syohin_name2")) & IIf(BlankCheckValue(r("Syohin_su2"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(r("Syohin_su2"), cmn.cmnModule.TypeS.Num).ToString()))
                 End If
                 If r("print_flg3").ToString() = "1" Then
                     If astring <> "" Then
                         astring = astring & vbCrLf
 
                     End If
-                    astring = astring + BlankCheckValue(BlankCheckValue(r("syohin_name3")) & IIf(BlankCheckValue(r("Syohin_su3"), cmn.cmnModule.TypeS.TypeInt) = 0, "", " × " & BlankCheckValue(r("Syohin_su3"), cmn.cmnModule.TypeS.TypeInt).ToString()))
+                    astring = astring + BlankCheckValue(BlankCheckValue(r("syohin_name3")) & IIf(BlankCheckValue(r("Syohin_su3"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(r("Syohin_su3"), cmn.cmnModule.TypeS.Num).ToString()))
                 End If
 
                 c_ld.stringLT(astring, wstartx + 1, wstarty + 7.1, 10, 10, 0.6)
@@ -780,15 +780,15 @@ Public Class Cpt_A5_inkjet_tyaku_a4
                 If r("ukedt_print_kbn").ToString() = "1" Then
                     ' Prints the last two digits of the year. Padding to 4 keeps Substring(2, 2)
                     ' from throwing on a blank or short value, which then prints as spaces.
-                    c_ld.stringLT(BlankCheckValue(r("ukedt_yy"), cmn.cmnModule.TypeS.TypeString).ToString().PadLeft(4, " "c).Substring(2, 2), wstartx + 6.4, wstarty + 2.2, 11, 0.4, 0.5)
-                    c_ld.stringLT(BlankCheckValue(r("ukedt_mm"), cmn.cmnModule.TypeS.TypeString).ToString().PadLeft(2, " "c), wstartx + 7.8, wstarty + 2.2, 11, 0.4, 0.5)
-                    c_ld.stringLT(BlankCheckValue(r("ukedt_dd"), cmn.cmnModule.TypeS.TypeString).ToString().PadLeft(2, " "c), wstartx + 8.8, wstarty + 2.2, 11, 0.4, 0.5)
-                    c_ld.stringLT(BlankCheckValue(r("ukedt_yy"), cmn.cmnModule.TypeS.TypeString).ToString().PadLeft(4, " "c).Substring(2, 2), wstartx + 6.4, wstarty + 2.35 + 7.9, 11, 0.4, 0.5)
-                    c_ld.stringLT(BlankCheckValue(r("ukedt_mm"), cmn.cmnModule.TypeS.TypeString).ToString().PadLeft(2, " "c), wstartx + 7.8, wstarty + 2.35 + 7.9, 11, 0.4, 0.5)
-                    c_ld.stringLT(BlankCheckValue(r("ukedt_dd"), cmn.cmnModule.TypeS.TypeString).ToString().PadLeft(2, " "c), wstartx + 8.8, wstarty + 2.35 + 7.9, 11, 0.4, 0.5)
-                    c_ld.stringLT(BlankCheckValue(r("ukedt_yy"), cmn.cmnModule.TypeS.TypeString).ToString().PadLeft(4, " "c).Substring(2, 2), wstartx + 6.9 + 10, wstarty + 2.4 + 7.9, 11, 0.4, 0.5)
-                    c_ld.stringLT(BlankCheckValue(r("ukedt_mm"), cmn.cmnModule.TypeS.TypeString).ToString().PadLeft(2, " "c), wstartx + 8.2 + 10, wstarty + 2.4 + 7.9, 11, 0.4, 0.5)
-                    c_ld.stringLT(BlankCheckValue(r("ukedt_dd"), cmn.cmnModule.TypeS.TypeString).ToString().PadLeft(2, " "c), wstartx + 9.3 + 10, wstarty + 2.4 + 7.9, 11, 0.4, 0.5)
+                    c_ld.stringLT(BlankCheckValue(r("ukedt_yy"), cmn.cmnModule.TypeS.Str).ToString().PadLeft(4, " "c).Substring(2, 2), wstartx + 6.4, wstarty + 2.2, 11, 0.4, 0.5)
+                    c_ld.stringLT(BlankCheckValue(r("ukedt_mm"), cmn.cmnModule.TypeS.Str).ToString().PadLeft(2, " "c), wstartx + 7.8, wstarty + 2.2, 11, 0.4, 0.5)
+                    c_ld.stringLT(BlankCheckValue(r("ukedt_dd"), cmn.cmnModule.TypeS.Str).ToString().PadLeft(2, " "c), wstartx + 8.8, wstarty + 2.2, 11, 0.4, 0.5)
+                    c_ld.stringLT(BlankCheckValue(r("ukedt_yy"), cmn.cmnModule.TypeS.Str).ToString().PadLeft(4, " "c).Substring(2, 2), wstartx + 6.4, wstarty + 2.35 + 7.9, 11, 0.4, 0.5)
+                    c_ld.stringLT(BlankCheckValue(r("ukedt_mm"), cmn.cmnModule.TypeS.Str).ToString().PadLeft(2, " "c), wstartx + 7.8, wstarty + 2.35 + 7.9, 11, 0.4, 0.5)
+                    c_ld.stringLT(BlankCheckValue(r("ukedt_dd"), cmn.cmnModule.TypeS.Str).ToString().PadLeft(2, " "c), wstartx + 8.8, wstarty + 2.35 + 7.9, 11, 0.4, 0.5)
+                    c_ld.stringLT(BlankCheckValue(r("ukedt_yy"), cmn.cmnModule.TypeS.Str).ToString().PadLeft(4, " "c).Substring(2, 2), wstartx + 6.9 + 10, wstarty + 2.4 + 7.9, 11, 0.4, 0.5)
+                    c_ld.stringLT(BlankCheckValue(r("ukedt_mm"), cmn.cmnModule.TypeS.Str).ToString().PadLeft(2, " "c), wstartx + 8.2 + 10, wstarty + 2.4 + 7.9, 11, 0.4, 0.5)
+                    c_ld.stringLT(BlankCheckValue(r("ukedt_dd"), cmn.cmnModule.TypeS.Str).ToString().PadLeft(2, " "c), wstartx + 9.3 + 10, wstarty + 2.4 + 7.9, 11, 0.4, 0.5)
                 End If
 
                 If r("haitatu_print_kbn").ToString() = "1" Then
@@ -879,7 +879,7 @@ Public Class Cpt_A5_inkjet_tyaku_a4
                 astring = ""
                 ' The right-hand part (x from 11.1) gets a single, larger copy of each field
                 ' instead of three copies.
-                If BlankCheckValue(r("todoke_zip"), cmn.cmnModule.TypeS.TypeString) = "" Then
+                If BlankCheckValue(r("todoke_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                     astring = ""
                 Else
                     astring = "〒" & Mid(BlankCheckValue(r("todoke_zip")), 1, 3) & "-" & Mid(BlankCheckValue(r("todoke_zip")), 4)
@@ -922,7 +922,7 @@ Public Class Cpt_A5_inkjet_tyaku_a4
                             c_ld.stringLT("TEL." + BlankCheckValue(r("irai_tel")), wstartx + 11.1, wstarty + 4.8, 12, 2.2, 0.3)
 
                             '郵便番号
-                            If BlankCheckValue(r("irai_zip"), cmn.cmnModule.TypeS.TypeString) = "" Then
+                            If BlankCheckValue(r("irai_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                                 astring = ""
                             Else
                                 astring = "〒" & Mid(BlankCheckValue(r("irai_zip")), 1, 3) & "-" & Mid(BlankCheckValue(r("irai_zip")), 4)
@@ -964,7 +964,7 @@ Public Class Cpt_A5_inkjet_tyaku_a4
                             c_ld.stringLT("TEL." + BlankCheckValue(r("company_tel")), wstartx + 11.1, wstarty + 4.8, 12, 2.2, 0.3)
 
                             '郵便番号
-                            If BlankCheckValue(r("company_zip"), cmn.cmnModule.TypeS.TypeString) = "" Then
+                            If BlankCheckValue(r("company_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                                 astring = ""
                             Else
                                 astring = "〒" & Mid(BlankCheckValue(r("company_zip")), 1, 3) & "-" & Mid(BlankCheckValue(r("company_zip")), 4)
@@ -995,7 +995,7 @@ Public Class Cpt_A5_inkjet_tyaku_a4
                     c_ld.stringLT("TEL." + BlankCheckValue(r("irai_tel")), wstartx + 11.1, wstarty + 4.8, 12, 2.2, 0.3)
 
                     '郵便番号
-                    If BlankCheckValue(r("irai_zip"), cmn.cmnModule.TypeS.TypeString) = "" Then
+                    If BlankCheckValue(r("irai_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                         astring = ""
                     Else
                         astring = "〒" & Mid(BlankCheckValue(r("irai_zip")), 1, 3) & "-" & Mid(BlankCheckValue(r("irai_zip")), 4)
@@ -1036,21 +1036,21 @@ Public Class Cpt_A5_inkjet_tyaku_a4
                 '品名
                 astring = ""
                 If r("print_flg1").ToString() = "1" Then
-                    astring = BlankCheckValue(BlankCheckValue(r("syohin_name1")) & IIf(BlankCheckValue(r("Syohin_su1"), cmn.cmnModule.TypeS.TypeInt) = 0, "", " × " & BlankCheckValue(r("Syohin_su1"), cmn.cmnModule.TypeS.TypeInt).ToString()))
+                    astring = BlankCheckValue(BlankCheckValue(r("syohin_name1")) & IIf(BlankCheckValue(r("Syohin_su1"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(r("Syohin_su1"), cmn.cmnModule.TypeS.Num).ToString()))
                 End If
                 If r("print_flg2").ToString() = "1" Then
                     If astring <> "" Then
                         astring = astring & vbCrLf
 
                     End If
-                    astring = astring + BlankCheckValue(BlankCheckValue(r("syohin_name2")) & IIf(BlankCheckValue(r("Syohin_su2"), cmn.cmnModule.TypeS.TypeInt) = 0, "", " × " & BlankCheckValue(r("Syohin_su2"), cmn.cmnModule.TypeS.TypeInt).ToString()))
+                    astring = astring + BlankCheckValue(BlankCheckValue(r("syohin_name2")) & IIf(BlankCheckValue(r("Syohin_su2"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(r("Syohin_su2"), cmn.cmnModule.TypeS.Num).ToString()))
                 End If
                 If r("print_flg3").ToString() = "1" Then
                     If astring <> "" Then
                         astring = astring & vbCrLf
 
                     End If
-                    astring = astring + BlankCheckValue(BlankCheckValue(r("syohin_name3")) & IIf(BlankCheckValue(r("Syohin_su3"), cmn.cmnModule.TypeS.TypeInt) = 0, "", " × " & BlankCheckValue(r("Syohin_su3"), cmn.cmnModule.TypeS.TypeInt).ToString()))
+                    astring = astring + BlankCheckValue(BlankCheckValue(r("syohin_name3")) & IIf(BlankCheckValue(r("Syohin_su3"), cmn.cmnModule.TypeS.Num) = 0, "", " × " & BlankCheckValue(r("Syohin_su3"), cmn.cmnModule.TypeS.Num).ToString()))
                 End If
                 c_ld.stringLT(astring, wstartx + 11.1, wstarty + 6.8, 8, 5.6, 0.6)
 
@@ -1085,9 +1085,9 @@ Public Class Cpt_A5_inkjet_tyaku_a4
 
                 '受付日
                 If r("ukedt_print_kbn").ToString() = "1" Then
-                    c_ld.stringLT(BlankCheckValue(r("ukedt_yy"), cmn.cmnModule.TypeS.TypeString).ToString().PadLeft(4, " "c).Substring(2, 2), wstartx + 16.9, wstarty + 1.1, 11, 0.4, 0.5)
-                    c_ld.stringLT(BlankCheckValue(r("ukedt_mm"), cmn.cmnModule.TypeS.TypeString).ToString().PadLeft(2, " "c), wstartx + 18.2, wstarty + 1.1, 11, 0.4, 0.5)
-                    c_ld.stringLT(BlankCheckValue(r("ukedt_dd"), cmn.cmnModule.TypeS.TypeString).ToString().PadLeft(2, " "c), wstartx + 19.3, wstarty + 1.1, 11, 0.4, 0.5)
+                    c_ld.stringLT(BlankCheckValue(r("ukedt_yy"), cmn.cmnModule.TypeS.Str).ToString().PadLeft(4, " "c).Substring(2, 2), wstartx + 16.9, wstarty + 1.1, 11, 0.4, 0.5)
+                    c_ld.stringLT(BlankCheckValue(r("ukedt_mm"), cmn.cmnModule.TypeS.Str).ToString().PadLeft(2, " "c), wstartx + 18.2, wstarty + 1.1, 11, 0.4, 0.5)
+                    c_ld.stringLT(BlankCheckValue(r("ukedt_dd"), cmn.cmnModule.TypeS.Str).ToString().PadLeft(2, " "c), wstartx + 19.3, wstarty + 1.1, 11, 0.4, 0.5)
                 End If
 
                 If r("haitatu_print_kbn").ToString() = "1" Then

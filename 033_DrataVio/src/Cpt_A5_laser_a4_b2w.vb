@@ -249,21 +249,21 @@ Public Class Cpt_A5_laser_a4_b2w
                     For Each dr In xmljuryoinfo.Tables(0).Rows
 
                         'データがあった場合
-                        If BlankCheckValue(dr("prtno"), TypeS.TYPE_STRING).ToString = "237" Then
+                        If BlankCheckValue(dr("prtno"), TypeS.Str).ToString = "237" Then
                             ' Only rows with prtno "237" are kept. The field order below is what
                             ' pd_PrintPage reads by index.
                             Dim getdata = New String(9) {}
 
-                            getdata(0) = BlankCheckValue(dr("prtno"), TypeS.TYPE_STRING).ToString '1プリンタNO
-                            getdata(1) = BlankCheckValue(dr("x"), TypeS.TYPE_STRING).ToString 'X軸
-                            getdata(2) = BlankCheckValue(dr("y"), TypeS.TYPE_STRING).ToString 'Y軸
-                            getdata(3) = BlankCheckValue(dr("x1"), TypeS.TYPE_STRING).ToString 'X軸1
-                            getdata(4) = BlankCheckValue(dr("y1"), TypeS.TYPE_STRING).ToString 'Y軸1
-                            getdata(5) = BlankCheckValue(dr("wid"), TypeS.TYPE_STRING).ToString '幅
-                            getdata(6) = BlankCheckValue(dr("heig"), TypeS.TYPE_STRING).ToString '高さ
-                            getdata(7) = BlankCheckValue(dr("syurui"), TypeS.TYPE_STRING).ToString '種類
-                            getdata(8) = BlankCheckValue(dr("moji"), TypeS.TYPE_STRING).ToString '文字
-                            getdata(9) = BlankCheckValue(dr("mojisize"), TypeS.TYPE_STRING).ToString '文字サイズ
+                            getdata(0) = BlankCheckValue(dr("prtno"), TypeS.Str).ToString '1プリンタNO
+                            getdata(1) = BlankCheckValue(dr("x"), TypeS.Str).ToString 'X軸
+                            getdata(2) = BlankCheckValue(dr("y"), TypeS.Str).ToString 'Y軸
+                            getdata(3) = BlankCheckValue(dr("x1"), TypeS.Str).ToString 'X軸1
+                            getdata(4) = BlankCheckValue(dr("y1"), TypeS.Str).ToString 'Y軸1
+                            getdata(5) = BlankCheckValue(dr("wid"), TypeS.Str).ToString '幅
+                            getdata(6) = BlankCheckValue(dr("heig"), TypeS.Str).ToString '高さ
+                            getdata(7) = BlankCheckValue(dr("syurui"), TypeS.Str).ToString '種類
+                            getdata(8) = BlankCheckValue(dr("moji"), TypeS.Str).ToString '文字
+                            getdata(9) = BlankCheckValue(dr("mojisize"), TypeS.Str).ToString '文字サイズ
 
                             fixprintdata.Add(getdata)
 
@@ -390,28 +390,28 @@ Public Class Cpt_A5_laser_a4_b2w
                 ' haso_print_kbn "1" puts the shipper panel in the lower-right area. Otherwise
                 ' showmode "on" puts the confirmation memo there. With neither, the recipient copy
                 ' frame goes there.
-                If BlankCheckValue(dr.Item("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Then
+                If BlankCheckValue(dr.Item("haso_print_kbn"), TypeS.Str).ToString = "1" Then
 
                     e.Graphics.DrawImage(My.Resources.FrameShukkaMotoInfoRightLaser, xdev * 10 + leftmargin + 112.5F, ydev * 10 + topmargin - 4 + 95, 90, 48)
 
                     ' The company name is printed when present. Otherwise the representative name
                     ' takes its place.
-                    If BlankCheckValue(dr("company_name"), TypeS.TYPE_STRING).ToString <> "" Then
-                        cld.stringLT(BlankCheckValue(dr("company_name"), TypeS.TYPE_STRING).ToString,
+                    If BlankCheckValue(dr("company_name"), TypeS.Str).ToString <> "" Then
+                        cld.stringLT(BlankCheckValue(dr("company_name"), TypeS.Str).ToString,
                                          xdev + 13.2, ydev + 10, 12, 4, 0.7)
                     Else
-                        cld.stringLT(BlankCheckValue(dr("daihyo_name"), TypeS.TYPE_STRING).ToString,
+                        cld.stringLT(BlankCheckValue(dr("daihyo_name"), TypeS.Str).ToString,
                                          xdev + 13.2, ydev + 10, 12, 4, 0.7)
                     End If
 
-                    cld.stringLT(BlankCheckValue(dr("company_add1"), TypeS.TYPE_STRING).ToString & vbNewLine & BlankCheckValue(dr("company_add2"), TypeS.TYPE_STRING).ToString,
+                    cld.stringLT(BlankCheckValue(dr("company_add1"), TypeS.Str).ToString & vbNewLine & BlankCheckValue(dr("company_add2"), TypeS.Str).ToString,
                                          xdev + 13.2, ydev + 10.8, 12, 5, 1.5)
 
-                    cld.stringLT(BlankCheckValue(dr("company_tel"), TypeS.TYPE_STRING).ToString,
+                    cld.stringLT(BlankCheckValue(dr("company_tel"), TypeS.Str).ToString,
                                          xdev + 13.2, ydev + 11.9, 12, 4, 0.7)
 
-                    If BlankCheckValue(dr("ukeno_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Then
-                        cld.stringLT("受付№:" & BlankCheckValue(dr("Denno"), TypeS.TYPE_STRING) & "-" & BlankCheckValue(dr("sort_no"), TypeS.TYPE_STRING), xdev + 13.2, ydev + 12.6, 7.0, 2.8, 0.4) '2.8で12桁
+                    If BlankCheckValue(dr("ukeno_print_kbn"), TypeS.Str).ToString = "1" Then
+                        cld.stringLT("受付№:" & BlankCheckValue(dr("Denno"), TypeS.Str) & "-" & BlankCheckValue(dr("sort_no"), TypeS.Str), xdev + 13.2, ydev + 12.6, 7.0, 2.8, 0.4) '2.8で12桁
 
                     End If
 
@@ -421,7 +421,7 @@ Public Class Cpt_A5_laser_a4_b2w
                     If showmode = "on" Then
 
                         '問合せ№
-                        Dim getkawase As String = BlankCheckValue(dr("toiawase"), TypeS.TYPE_STRING)
+                        Dim getkawase As String = BlankCheckValue(dr("toiawase"), TypeS.Str)
 
                         ' The memo and its barcode appear only when there is a tracking number.
                         ' With none, this lower-right area stays empty, because this branch draws
@@ -431,7 +431,7 @@ Public Class Cpt_A5_laser_a4_b2w
                             cld.stringLT("発送元確認票",
                              xdev + 11.5, ydev + 9.5, 11, 2.3, 0.4)
 
-                            cld.stringLT("受付№:" & BlankCheckValue(dr("Denno"), TypeS.TYPE_STRING) & "-" & BlankCheckValue(dr("sort_no"), TypeS.TYPE_STRING),
+                            cld.stringLT("受付№:" & BlankCheckValue(dr("Denno"), TypeS.Str) & "-" & BlankCheckValue(dr("sort_no"), TypeS.Str),
                              xdev + 14, ydev + 9.55, 7.0, 2.8, 0.4) '2.8で12桁
 
 
@@ -444,7 +444,7 @@ Public Class Cpt_A5_laser_a4_b2w
                             cld.stringLT("メモ:",
                  xdev + 11.5, ydev + 10.05, 11, 2.3, 0.4)
 
-                            cld.stringLT(BlankCheckValue(dr("tekiyo"), TypeS.TYPE_STRING),
+                            cld.stringLT(BlankCheckValue(dr("tekiyo"), TypeS.Str),
              xdev + 12.5, ydev + 10.05, 11, 7.5, 1)
 
                             '問合せ№の印字
@@ -480,11 +480,11 @@ Public Class Cpt_A5_laser_a4_b2w
 
                             Dim s2 As String
                             s2 = ""
-                            s2 = BlankCheckValue(dr("irai_name"), TypeS.TYPE_STRING) + " "
+                            s2 = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
                             ' Honorific code "001" gives 様, "002" gives 御中 and "003" gives 先生. Any
                             ' other value, including empty, also gives 様. The name and the
                             ' honorific are joined by one space.
-                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.TYPE_STRING)
+                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                                 Case "001"
                                     s2 = s2 + "様"
                                 Case "002"
@@ -501,8 +501,8 @@ Public Class Cpt_A5_laser_a4_b2w
                                              xdev + 11.5, ydev + 13, 6, 2.3, 0.4)
 
                             s2 = ""
-                            s2 = BlankCheckValue(dr("todoke_name"), TypeS.TYPE_STRING) + " "
-                            Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.TYPE_STRING)
+                            s2 = BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
+                            Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                                 Case "001"
                                     s2 = s2 + "様"
                                 Case "002"
@@ -526,7 +526,7 @@ Public Class Cpt_A5_laser_a4_b2w
                 End If
 
                 '仕分けコード
-                If BlankCheckValue(dr.Item("siwake_cd").ToString, TypeS.TYPE_STRING) = "" Then
+                If BlankCheckValue(dr.Item("siwake_cd").ToString, TypeS.Str) = "" Then
                     getdeno = ""
                 Else
                     ' Substring(1, 6) skips the first character and keeps the next six, so
@@ -572,28 +572,28 @@ Public Class Cpt_A5_laser_a4_b2w
                 'お届け先情報電話番号チェック
                 s1 = ""
 
-                cld.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.TYPE_STRING),
+                cld.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str),
                   xdev + 1.6, ydev + 1.7, 12, 3.5, 0.5)
                 ' The second copy is 7.9 lower (79 mm), in the lower-left copy. A third copy goes
                 ' 10 to the right (100 mm) in the lower-right copy.
-                cld.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.TYPE_STRING),
+                cld.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str),
                   xdev + 1.6, ydev + 1.7 + 7.9, 10, 3.5, 0.5)
 
                 ' When the lower-right area holds the shipper panel or the confirmation memo, the
                 ' third copy is skipped. The same test guards every lower-right copy below.
-                If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                 Else
-                    cld.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.TYPE_STRING),
+                    cld.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str),
                          xdev + 1.6 + 10, ydev + 1.7 + 7.9, 10, 3.5, 0.5)
                 End If
 
                 'お届け先情報郵便番号チェック
-                If BlankCheckValue(dr("todoke_zip"), TypeS.TYPE_STRING) = "" Then
+                If BlankCheckValue(dr("todoke_zip"), TypeS.Str) = "" Then
                     s1 = ""
                 Else
                     ' A 7-digit code "1234567" prints as "〒123-4567". Mid accepts shorter text, so
                     ' "12" prints as "〒12-". An empty zip prints nothing.
-                    s1 = "〒" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.TYPE_STRING), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.TYPE_STRING), 4)
+                    s1 = "〒" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 4)
                 End If
 
                 cld.stringLT(s1,
@@ -601,21 +601,21 @@ Public Class Cpt_A5_laser_a4_b2w
                 cld.stringLT(s1,
                   xdev + 5.7, ydev + 1.7 + 7.9, 10, 2, 0.5)
 
-                If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                 Else
                     cld.stringLT(s1,
                     xdev + 5.7 + 9.3, ydev + 1.7 + 7.9, 10, 2, 0.5)
                 End If
 
                 'お届け先住所
-                s1 = BlankCheckValue(dr("todoke_add1"), TypeS.TYPE_STRING) + vbNewLine + BlankCheckValue(dr("todoke_add2"), TypeS.TYPE_STRING)
+                s1 = BlankCheckValue(dr("todoke_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(dr("todoke_add2"), TypeS.Str)
                 ' The recipient's second address line is always joined with a line break, even
                 ' when it is empty.
                 cld.stringLT(s1,
                    xdev + 1.6, ydev + 2.1, 12, 7, 1)
                 cld.stringLT(s1,
                    xdev + 1.6, ydev + 2.1 + 7.9, 10, 7, 0.8)
-                If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
 
                 Else
                     cld.stringLT(s1,
@@ -623,19 +623,19 @@ Public Class Cpt_A5_laser_a4_b2w
                 End If
 
 
-                s1 = BlankCheckValue(dr("todoke_name2"), TypeS.TYPE_STRING)
+                s1 = BlankCheckValue(dr("todoke_name2"), TypeS.Str)
                 cld.stringLT(s1,
                   xdev + 1.6, ydev + 3.1, 11, 7, 0.5)
                 cld.stringLT(s1,
                   xdev + 1.6, ydev + 2.9 + 7.9, 10, 7, 0.4)
-                If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                 Else
                     cld.stringLT(s1,
                     xdev + 1.6 + 10, ydev + 2.9 + 7.9, 10, 6, 0.4)
                 End If
 
-                s1 = BlankCheckValue(dr("todoke_name"), TypeS.TYPE_STRING) + " "
-                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.TYPE_STRING)
+                s1 = BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         s1 = s1 + "様"
                     Case "002"
@@ -650,7 +650,7 @@ Public Class Cpt_A5_laser_a4_b2w
                 cld.stringLT(s1, xdev + 1.6, ydev + 3.3 + 7.9, 10, 7, 0.5)
 
 
-                If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                 Else
                     cld.stringLT(s1, xdev + 1.6 + 10, ydev + 3.3 + 7.9, 10, 6, 0.5)
                 End If
@@ -665,63 +665,63 @@ Public Class Cpt_A5_laser_a4_b2w
                     ' The sample rows have equal ids and code '1'.
                     Select Case dr("irai_print_kbn").ToString
                         Case "1"
-                            cld.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.TYPE_STRING),
+                            cld.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str),
                               xdev + 1.9, ydev + 4.15, 11, 2.2, 0.3)
-                            cld.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.TYPE_STRING),
+                            cld.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str),
                               xdev + 1.95, ydev + 4.2 + 7.4, 11, 2.2, 0.3)
-                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                             Else
-                                cld.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.TYPE_STRING),
+                                cld.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str),
                                   xdev + 1.95 + 10, ydev + 4.2 + 7.4, 11, 2.2, 0.3)
                             End If
 
-                            If BlankCheckValue(dr("irai_zip"), TypeS.TYPE_STRING) = "" Then
+                            If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                                 s1 = ""
                             Else
-                                s1 = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.TYPE_STRING), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.TYPE_STRING), 4)
+                                s1 = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                             End If
                             cld.stringLT(s1, xdev + 5.4, ydev + 4.15, 11, 1.2, 0.3)
                             cld.stringLT(s1, xdev + 5.45, ydev + 4.2 + 7.4, 11, 1.2, 0.3)
-                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                             Else
                                 cld.stringLT(s1, xdev + 5.45 + 9, ydev + 4.2 + 7.4, 11, 1.2, 0.3)
                             End If
 
-                            s1 = BlankCheckValue(dr("irai_add1"), TypeS.TYPE_STRING)
+                            s1 = BlankCheckValue(dr("irai_add1"), TypeS.Str)
                             ' The sender's second address line is added only when present, unlike
                             ' the recipient's.
-                            If BlankCheckValue(dr("irai_add2"), TypeS.TYPE_STRING).ToString <> "" Then
-                                s1 = s1 + vbNewLine + BlankCheckValue(dr("irai_add2"), TypeS.TYPE_STRING)
+                            If BlankCheckValue(dr("irai_add2"), TypeS.Str).ToString <> "" Then
+                                s1 = s1 + vbNewLine + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                             End If
                             ' When name2 is present, the address box shrinks from 0.9 to 0.6 tall
                             ' and the name moves from 5.25 down to 5.35. This leaves room for
                             ' name2 at 5.05.
-                            If BlankCheckValue(dr("irai_name2"), TypeS.TYPE_STRING).ToString <> "" Then
+                            If BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString <> "" Then
                                 cld.stringLT(s1, xdev + 1.9, ydev + 4.45, 11, 5, 0.6)
                                 cld.stringLT(s1, xdev + 1.95, ydev + 4.5 + 7.4, 10, 7, 0.6)
-                                If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                                 Else
                                     cld.stringLT(s1, xdev + 1.95 + 10, ydev + 4.5 + 7.4, 10, 6, 0.6)
                                 End If
                             Else
                                 cld.stringLT(s1, xdev + 1.9, ydev + 4.45, 11, 5, 0.9)
                                 cld.stringLT(s1, xdev + 1.95, ydev + 4.5 + 7.4, 10, 7, 0.9)
-                                If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                                 Else
                                     cld.stringLT(s1, xdev + 1.95 + 10, ydev + 4.5 + 7.4, 10, 6, 0.9)
                                 End If
                             End If
 
-                            s1 = BlankCheckValue(dr("irai_name2"), TypeS.TYPE_STRING)
+                            s1 = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                             cld.stringLT(s1, xdev + 1.9, ydev + 5.05, 11, 5, 0.3)
                             cld.stringLT(s1, xdev + 1.95, ydev + 5.1 + 7.4, 11, 7, 0.3)
-                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                             Else
                                 cld.stringLT(s1, xdev + 1.95 + 10, ydev + 5.1 + 7.4, 11, 6, 0.3)
                             End If
 
-                            s1 = BlankCheckValue(dr("irai_name"), TypeS.TYPE_STRING) + " "
-                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.TYPE_STRING)
+                            s1 = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                                 Case "001"
                                     s1 = s1 + "様"
                                 Case "002"
@@ -731,17 +731,17 @@ Public Class Cpt_A5_laser_a4_b2w
                                 Case Else
                                     s1 = s1 + "様"
                             End Select
-                            If BlankCheckValue(dr("irai_name2"), TypeS.TYPE_STRING).ToString <> "" Then
+                            If BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString <> "" Then
                                 cld.stringLT(s1, xdev + 1.9, ydev + 5.35, 11, 5, 0.4)
                                 cld.stringLT(s1, xdev + 1.95, ydev + 5.4 + 7.4, 11, 7, 0.3)
-                                If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                                 Else
                                     cld.stringLT(s1, xdev + 1.95 + 10, ydev + 5.4 + 7.4, 11, 6, 0.3)
                                 End If
                             Else
                                 cld.stringLT(s1, xdev + 1.9, ydev + 5.25, 11, 5, 0.4)
                                 cld.stringLT(s1, xdev + 1.95, ydev + 5.3 + 7.4, 11, 7, 0.4)
-                                If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                                 Else
                                     cld.stringLT(s1, xdev + 1.95 + 10, ydev + 5.3 + 7.4, 11, 6, 0.4)
                                 End If
@@ -750,68 +750,68 @@ Public Class Cpt_A5_laser_a4_b2w
                         ' The company's address, name and representative are printed instead of
                         ' the customer's. The representative name gets no honorific.
                         Case "2"
-                            cld.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.TYPE_STRING),
+                            cld.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str),
                               xdev + 1.9, ydev + 4.15, 11, 2.2, 0.3)
-                            cld.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.TYPE_STRING),
+                            cld.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str),
                               xdev + 1.95, ydev + 4.2 + 7.4, 11, 2.2, 0.3)
-                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                             Else
-                                cld.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.TYPE_STRING),
+                                cld.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str),
                                   xdev + 1.95 + 10, ydev + 4.2 + 7.4, 11, 2.2, 0.3)
                             End If
 
-                            If BlankCheckValue(dr("company_zip"), TypeS.TYPE_STRING) = "" Then
+                            If BlankCheckValue(dr("company_zip"), TypeS.Str) = "" Then
                                 s1 = ""
                             Else
-                                s1 = "〒" & Mid(BlankCheckValue(dr("company_zip"), TypeS.TYPE_STRING), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.TYPE_STRING), 4)
+                                s1 = "〒" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 4)
                             End If
                             cld.stringLT(s1, xdev + 5.4, ydev + 4.15, 11, 1.2, 0.3)
                             cld.stringLT(s1, xdev + 5.45, ydev + 4.2 + 7.4, 11, 1.2, 0.3)
-                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                             Else
                                 cld.stringLT(s1, xdev + 5.45 + 9, ydev + 4.2 + 7.4, 11, 1.2, 0.3)
                             End If
 
-                            s1 = BlankCheckValue(dr("company_add1"), TypeS.TYPE_STRING)
-                            If BlankCheckValue(dr("company_add2"), TypeS.TYPE_STRING).ToString <> "" Then
-                                s1 = s1 + vbNewLine + BlankCheckValue(dr("company_add2"), TypeS.TYPE_STRING)
+                            s1 = BlankCheckValue(dr("company_add1"), TypeS.Str)
+                            If BlankCheckValue(dr("company_add2"), TypeS.Str).ToString <> "" Then
+                                s1 = s1 + vbNewLine + BlankCheckValue(dr("company_add2"), TypeS.Str)
                             End If
-                            If BlankCheckValue(dr("company_name"), TypeS.TYPE_STRING).ToString <> "" Then
+                            If BlankCheckValue(dr("company_name"), TypeS.Str).ToString <> "" Then
                                 cld.stringLT(s1, xdev + 1.9, ydev + 4.45, 11, 5, 0.6)
                                 cld.stringLT(s1, xdev + 1.95, ydev + 4.5 + 7.4, 10, 7, 0.6)
-                                If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                                 Else
                                     cld.stringLT(s1, xdev + 1.95 + 10, ydev + 4.5 + 7.4, 10, 6, 0.6)
                                 End If
                             Else
                                 cld.stringLT(s1, xdev + 1.9, ydev + 4.45, 11, 5, 0.9)
                                 cld.stringLT(s1, xdev + 1.95, ydev + 4.5 + 7.4, 10, 7, 0.9)
-                                If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                                 Else
                                     cld.stringLT(s1, xdev + 1.95 + 10, ydev + 4.5 + 7.4, 10, 6, 0.9)
                                 End If
                             End If
 
-                            s1 = BlankCheckValue(dr("company_name"), TypeS.TYPE_STRING)
+                            s1 = BlankCheckValue(dr("company_name"), TypeS.Str)
                             cld.stringLT(s1, xdev + 1.9, ydev + 5.05, 11, 5, 0.3)
                             cld.stringLT(s1, xdev + 1.95, ydev + 5.1 + 7.4, 11, 7, 0.3)
-                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                             Else
                                 cld.stringLT(s1, xdev + 1.95 + 10, ydev + 5.1 + 7.4, 11, 6, 0.3)
                             End If
 
-                            s1 = BlankCheckValue(dr("daihyo_name"), TypeS.TYPE_STRING) + " "
-                            If BlankCheckValue(dr("company_name"), TypeS.TYPE_STRING).ToString <> "" Then
+                            s1 = BlankCheckValue(dr("daihyo_name"), TypeS.Str) + " "
+                            If BlankCheckValue(dr("company_name"), TypeS.Str).ToString <> "" Then
                                 cld.stringLT(s1, xdev + 1.9, ydev + 5.35, 11, 5, 0.4)
                                 cld.stringLT(s1, xdev + 1.95, ydev + 5.4 + 7.4, 11, 7, 0.3)
-                                If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                                 Else
                                     cld.stringLT(s1, xdev + 1.95 + 10, ydev + 5.4 + 7.4, 11, 6, 0.3)
                                 End If
                             Else
                                 cld.stringLT(s1, xdev + 1.9, ydev + 5.25, 11, 5, 0.4)
                                 cld.stringLT(s1, xdev + 1.95, ydev + 5.3 + 7.4, 11, 7, 0.4)
-                                If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                                 Else
                                     cld.stringLT(s1, xdev + 1.95 + 10, ydev + 5.3 + 7.4, 11, 6, 0.4)
                                 End If
@@ -820,58 +820,58 @@ Public Class Cpt_A5_laser_a4_b2w
                 Else
                     ' When the ids differ, the customer's own sender details are always printed
                     ' and irai_print_kbn is not consulted.
-                    cld.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.TYPE_STRING),
+                    cld.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str),
                       xdev + 1.9, ydev + 4.15, 11, 2.2, 0.3)
-                    cld.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.TYPE_STRING),
+                    cld.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str),
                       xdev + 1.95, ydev + 4.2 + 7.4, 11, 2.2, 0.3)
-                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                     Else
-                        cld.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.TYPE_STRING),
+                        cld.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str),
                           xdev + 1.95 + 10, ydev + 4.2 + 7.4, 11, 2.2, 0.3)
                     End If
 
-                    If BlankCheckValue(dr("irai_zip"), TypeS.TYPE_STRING) = "" Then
+                    If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                         s1 = ""
                     Else
-                        s1 = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.TYPE_STRING), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.TYPE_STRING), 4)
+                        s1 = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                     End If
                     cld.stringLT(s1, xdev + 5.4, ydev + 4.15, 11, 1.2, 0.3)
                     cld.stringLT(s1, xdev + 5.45, ydev + 4.2 + 7.4, 11, 1.2, 0.3)
-                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                     Else
                         cld.stringLT(s1, xdev + 5.45 + 9, ydev + 4.2 + 7.4, 11, 1.2, 0.3)
                     End If
 
-                    s1 = BlankCheckValue(dr("irai_add1"), TypeS.TYPE_STRING)
-                    If BlankCheckValue(dr("irai_add2"), TypeS.TYPE_STRING).ToString <> "" Then
-                        s1 = s1 + vbNewLine + BlankCheckValue(dr("irai_add2"), TypeS.TYPE_STRING)
+                    s1 = BlankCheckValue(dr("irai_add1"), TypeS.Str)
+                    If BlankCheckValue(dr("irai_add2"), TypeS.Str).ToString <> "" Then
+                        s1 = s1 + vbNewLine + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                     End If
-                    If BlankCheckValue(dr("irai_name2"), TypeS.TYPE_STRING).ToString <> "" Then
+                    If BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString <> "" Then
                         cld.stringLT(s1, xdev + 1.9, ydev + 4.45, 11, 5, 0.6)
                         cld.stringLT(s1, xdev + 1.95, ydev + 4.5 + 7.4, 10, 7, 0.6)
-                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                         Else
                             cld.stringLT(s1, xdev + 1.95 + 10, ydev + 4.5 + 7.4, 10, 6, 0.6)
                         End If
                     Else
                         cld.stringLT(s1, xdev + 1.9, ydev + 4.45, 11, 5, 0.9)
                         cld.stringLT(s1, xdev + 1.95, ydev + 4.5 + 7.4, 10, 7, 0.9)
-                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                         Else
                             cld.stringLT(s1, xdev + 1.95 + 10, ydev + 4.5 + 7.4, 10, 6, 0.9)
                         End If
                     End If
 
-                    s1 = BlankCheckValue(dr("irai_name2"), TypeS.TYPE_STRING)
+                    s1 = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                     cld.stringLT(s1, xdev + 1.9, ydev + 5.05, 11, 5, 0.3)
                     cld.stringLT(s1, xdev + 1.95, ydev + 5.1 + 7.4, 11, 7, 0.3)
-                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                     Else
                         cld.stringLT(s1, xdev + 1.95 + 10, ydev + 5.1 + 7.4, 11, 6, 0.3)
                     End If
 
-                    s1 = BlankCheckValue(dr("irai_name"), TypeS.TYPE_STRING) + " "
-                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.TYPE_STRING)
+                    s1 = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                         Case "001"
                             s1 = s1 + "様"
                         Case "002"
@@ -881,17 +881,17 @@ Public Class Cpt_A5_laser_a4_b2w
                         Case Else
                             s1 = s1 + "様"
                     End Select
-                    If BlankCheckValue(dr("irai_name2"), TypeS.TYPE_STRING).ToString <> "" Then
+                    If BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString <> "" Then
                         cld.stringLT(s1, xdev + 1.9, ydev + 5.35, 11, 5, 0.4)
                         cld.stringLT(s1, xdev + 1.95, ydev + 5.4 + 7.4, 11, 7, 0.3)
-                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                         Else
                             cld.stringLT(s1, xdev + 1.95 + 10, ydev + 5.4 + 7.4, 11, 6, 0.3)
                         End If
                     Else
                         cld.stringLT(s1, xdev + 1.9, ydev + 5.25, 11, 5, 0.4)
                         cld.stringLT(s1, xdev + 1.95, ydev + 5.3 + 7.4, 11, 7, 0.4)
-                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                         Else
                             cld.stringLT(s1, xdev + 1.95 + 10, ydev + 5.3 + 7.4, 11, 6, 0.4)
                         End If
@@ -906,36 +906,36 @@ Public Class Cpt_A5_laser_a4_b2w
                 ' A quantity adds " × n", so "みかん" with 3 prints "みかん × 3". A zero quantity prints
                 ' the name alone.
                 If dr("print_flg1").ToString = "1" Then
-                    s1 = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.TYPE_STRING) _
-                    & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.TYPE_NUMERIC_INTEGER) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.TYPE_NUMERIC_INTEGER).ToString), TypeS.TYPE_STRING)
+                    s1 = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) _
+                    & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                     cld.stringLT(s1, xdev + 1.9, ydev + 5.7, 10, 4, 0.45)
                     cld.stringLT(s1, xdev + 1.95, ydev + 5.7 + 7.4, 8, 7, 0.2)
 
-                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                     Else
                         cld.stringLT(s1, xdev + 1.98 + 10, ydev + 5.7 + 7.4, 8, 6, 0.2)
                     End If
                 End If
                 s1 = ""
                 If dr("print_flg2").ToString = "1" Then
-                    s1 = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.TYPE_STRING) _
-                    & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.TYPE_NUMERIC_INTEGER) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.TYPE_NUMERIC_INTEGER).ToString), TypeS.TYPE_STRING)
+                    s1 = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) _
+                    & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                     cld.stringLT(s1, xdev + 1.9, ydev + 6.1, 10, 4, 0.45)
                     cld.stringLT(s1, xdev + 1.95, ydev + 5.9 + 7.4, 8, 7, 0.2)
 
-                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                     Else
                         cld.stringLT(s1, xdev + 1.98 + 10, ydev + 5.9 + 7.4, 8, 6, 0.2)
                     End If
                 End If
                 s1 = ""
                 If dr("print_flg3").ToString = "1" Then
-                    s1 = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.TYPE_STRING) _
-                    & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.TYPE_NUMERIC_INTEGER) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.TYPE_NUMERIC_INTEGER).ToString), TypeS.TYPE_STRING)
+                    s1 = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) _
+                    & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                     cld.stringLT(s1, xdev + 1.9, ydev + 6.5, 10, 4, 0.45)
                     cld.stringLT(s1, xdev + 1.95, ydev + 6.1 + 7.4, 8, 7, 0.2)
 
-                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                     Else
                         cld.stringLT(s1, xdev + 1.98 + 10, ydev + 6.1 + 7.4, 8, 6, 0.2)
                     End If
@@ -944,18 +944,18 @@ Public Class Cpt_A5_laser_a4_b2w
                 ' The note and the noshi text appear only in the upper-left and right-hand blocks,
                 ' never in the lower copies.
                 If dr("tekiyo_print_kbn").ToString = "1" Then
-                    s1 = BlankCheckValue(dr("tekiyo"), TypeS.TYPE_STRING)
+                    s1 = BlankCheckValue(dr("tekiyo"), TypeS.Str)
                     cld.stringLT(s1, xdev + 1.9, ydev + 7.0, 10, 2.6, 0.6)
                 End If
                 s1 = ""
                 If dr("nosi_print_kbn").ToString = "1" Then
-                    s1 = BlankCheckValue(dr("nosi"), TypeS.TYPE_STRING)
+                    s1 = BlankCheckValue(dr("nosi"), TypeS.Str)
                     cld.stringLT(s1, xdev + 1.9, ydev + 7.6, 10, 2.6, 0.3)
                 End If
 
 
                 '問合せ№
-                getdeno = BlankCheckValue(dr("toiawase"), TypeS.TYPE_STRING)
+                getdeno = BlankCheckValue(dr("toiawase"), TypeS.Str)
                 If getdeno <> "" Then
                     ' Splitting into 4-4-4 reads characters 0 to 11, so toiawase must have at
                     ' least 12 characters. For example, "123456789012" prints as "1234-5678-9012".
@@ -964,7 +964,7 @@ Public Class Cpt_A5_laser_a4_b2w
                     cld.stringLT(getdeno.Substring(0, 4) & "-" & getdeno.Substring(4, 4) & "-" & getdeno.Substring(8, 4),
                      xdev + 8.45, ydev + 1.25 + 7.9, 10, 2.3, 0.5)
 
-                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                     Else
 
                         cld.stringLT(getdeno.Substring(0, 4) & "-" & getdeno.Substring(4, 4) & "-" & getdeno.Substring(8, 4),
@@ -996,17 +996,17 @@ Public Class Cpt_A5_laser_a4_b2w
                 If dr("ukedt_print_kbn").ToString = "1" Then
                     ' The year is padded to 4 characters and cut to 4. Month and day are padded to
                     ' 2, so 7 prints as " 7".
-                    cld.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.TYPE_STRING).ToString.PadLeft(4, " "c).Substring(0, 4), xdev + 8.9, ydev + 1.65, 8, 0.4, 0.3)
-                    cld.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.TYPE_STRING).ToString.PadLeft(2, " "c), xdev + 9.8, ydev + 1.65, 8, 0.4, 0.3)
-                    cld.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.TYPE_STRING).ToString.PadLeft(2, " "c), xdev + 10.4, ydev + 1.65, 8, 0.4, 0.3)
-                    cld.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.TYPE_STRING).ToString.PadLeft(4, " "c).Substring(0, 4), xdev + 9, ydev + 1.65 + 7.9, 8, 0.4, 0.3)
-                    cld.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.TYPE_STRING).ToString.PadLeft(2, " "c), xdev + 9.85, ydev + 1.65 + 7.9, 8, 0.4, 0.3)
-                    cld.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.TYPE_STRING).ToString.PadLeft(2, " "c), xdev + 10.4, ydev + 1.65 + 7.9, 8, 0.4, 0.3)
-                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                    cld.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(0, 4), xdev + 8.9, ydev + 1.65, 8, 0.4, 0.3)
+                    cld.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), xdev + 9.8, ydev + 1.65, 8, 0.4, 0.3)
+                    cld.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), xdev + 10.4, ydev + 1.65, 8, 0.4, 0.3)
+                    cld.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(0, 4), xdev + 9, ydev + 1.65 + 7.9, 8, 0.4, 0.3)
+                    cld.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), xdev + 9.85, ydev + 1.65 + 7.9, 8, 0.4, 0.3)
+                    cld.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), xdev + 10.4, ydev + 1.65 + 7.9, 8, 0.4, 0.3)
+                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                     Else
-                        cld.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.TYPE_STRING).ToString.PadLeft(4, " "c).Substring(0, 4), xdev + 9.1 + 9, ydev + 1.65 + 7.9, 8, 0.4, 0.3)
-                        cld.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.TYPE_STRING).ToString.PadLeft(2, " "c), xdev + 9.95 + 9, ydev + 1.65 + 7.9, 8, 0.4, 0.3)
-                        cld.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.TYPE_STRING).ToString.PadLeft(2, " "c), xdev + 10.55 + 9, ydev + 1.65 + 7.9, 8, 0.4, 0.3)
+                        cld.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(0, 4), xdev + 9.1 + 9, ydev + 1.65 + 7.9, 8, 0.4, 0.3)
+                        cld.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), xdev + 9.95 + 9, ydev + 1.65 + 7.9, 8, 0.4, 0.3)
+                        cld.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), xdev + 10.55 + 9, ydev + 1.65 + 7.9, 8, 0.4, 0.3)
                     End If
                 End If
 
@@ -1023,7 +1023,7 @@ Public Class Cpt_A5_laser_a4_b2w
                     cld.stringLT("月", xdev + 9.7, ydev + 2.6 + 7.9, 11, 0.5, 0.5)
                     cld.stringLT(dt.Day.ToString("00"), xdev + 10.1, ydev + 2.6 + 7.9, 11, 0.5, 0.5)
                     cld.stringLT("日", xdev + 10.5, ydev + 2.6 + 7.9, 11, 0.5, 0.5)
-                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                    If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                     Else
                         cld.stringLT(dt.Month.ToString("00"), xdev + 9.5 + 9, ydev + 2.65 + 7.9, 11, 0.5, 0.5)
                         cld.stringLT("月", xdev + 9.9 + 9, ydev + 2.65 + 7.9, 11, 0.5, 0.5)
@@ -1041,7 +1041,7 @@ Public Class Cpt_A5_laser_a4_b2w
                         Case 1 To 11
                             cld.stringLT("午前中", xdev + 9.3, ydev + 3.55, 11, 1.5, 0.4)
                             cld.stringLT("午前中", xdev + 9.4, ydev + 3.65 + 7.9, 11, 1.5, 0.4)
-                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                             Else
                                 cld.stringLT("午前中", xdev + 9.5 + 9, ydev + 3.65 + 8.1, 11, 1.5, 0.4)
                             End If
@@ -1049,35 +1049,35 @@ Public Class Cpt_A5_laser_a4_b2w
                         Case 14 To 15
                             cld.stringLT("14～16時", xdev + 9.3, ydev + 3.55, 11, 1.5, 0.4)
                             cld.stringLT("14～16時", xdev + 9.4, ydev + 3.65 + 7.9, 11, 1.5, 0.4)
-                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                             Else
                                 cld.stringLT("14～16時", xdev + 9.5 + 9, ydev + 3.65 + 8.1, 11, 1.5, 0.4)
                             End If
                         Case 16 To 17
                             cld.stringLT("16～18時", xdev + 9.3, ydev + 3.55, 11, 1.5, 0.4)
                             cld.stringLT("16～18時", xdev + 9.4, ydev + 3.65 + 7.9, 11, 1.5, 0.4)
-                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                             Else
                                 cld.stringLT("16～18時", xdev + 9.5 + 9, ydev + 3.65 + 8.1, 11, 1.5, 0.4)
                             End If
                         Case 18 To 19
                             cld.stringLT("18～20時", xdev + 9.3, ydev + 3.55, 11, 1.5, 0.4)
                             cld.stringLT("18～20時", xdev + 9.4, ydev + 3.65 + 7.9, 11, 1.5, 0.4)
-                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                             Else
                                 cld.stringLT("18～20時", xdev + 9.5 + 9, ydev + 3.65 + 8.1, 11, 1.5, 0.4)
                             End If
                         Case 20 To 21
                             cld.stringLT("19～21時", xdev + 9.3, ydev + 3.55, 11, 1.5, 0.4)
                             cld.stringLT("19～21時", xdev + 9.4, ydev + 3.65 + 7.9, 11, 1.5, 0.4)
-                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                             Else
                                 cld.stringLT("19～21時", xdev + 9.6 + 9, ydev + 3.6 + 8.1, 11, 1.5, 0.4)
                             End If
                         Case Else
                             cld.stringLT("指定なし", xdev + 9.3, ydev + 3.55, 11, 1.5, 0.4)
                             cld.stringLT("指定なし", xdev + 9.4, ydev + 3.65 + 7.9, 11, 1.5, 0.4)
-                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                             Else
                                 cld.stringLT("指定なし", xdev + 9.5 + 9, ydev + 3.65 + 8.1, 11, 1.5, 0.4)
                             End If
@@ -1116,11 +1116,11 @@ Public Class Cpt_A5_laser_a4_b2w
                 End If
 
                 s1 = ""
-                s1 = BlankCheckValue(dr("lcd"), TypeS.TYPE_STRING)
+                s1 = BlankCheckValue(dr("lcd"), TypeS.Str)
                 cld.stringLT(s1, xdev + 2.7, ydev + 8.41, 7, 1, 0.3)
                 cld.stringLT(s1, xdev + 10, ydev + 8.4 + 5.2, 7, 1, 0.3)
                 cld.stringLT("0120-01-9625", xdev + 4.9, ydev + 8.45 + 5.2, 8, 2.2, 0.4)
-                If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                 Else
                     cld.stringLT(s1, xdev + 8.7 + 9.8, ydev + 8 + 5.35, 8, 1, 0.3)
                     cld.stringLT("0120-01-9625", xdev + 8.75 + 9.8, ydev + 8.4 + 5.2, 8, 1.5, 0.3)
@@ -1138,24 +1138,24 @@ Public Class Cpt_A5_laser_a4_b2w
                 Dim offsety As Decimal = -0.15D
 
                 'お届け先情報
-                cld.stringLC("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.TYPE_STRING),
+                cld.stringLC("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str),
                     xdev + 11.4 + offsetx, ydev + 0.7 + offsety, 12, 6.5, 0.5)
                 s1 = ""
-                If BlankCheckValue(dr("todoke_zip"), TypeS.TYPE_STRING) = "" Then
+                If BlankCheckValue(dr("todoke_zip"), TypeS.Str) = "" Then
                     s1 = ""
                 Else
-                    s1 = "〒" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.TYPE_STRING), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.TYPE_STRING), 4)
+                    s1 = "〒" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 4)
                 End If
                 cld.stringLC(s1, xdev + 11.4 + offsetx, ydev + 1.1 + offsety, 12, 6.5, 0.5)
                 s1 = ""
-                s1 = BlankCheckValue(dr("todoke_add1"), TypeS.TYPE_STRING) + vbNewLine + BlankCheckValue(dr("todoke_add2"), TypeS.TYPE_STRING)
+                s1 = BlankCheckValue(dr("todoke_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(dr("todoke_add2"), TypeS.Str)
                 cld.stringLT(s1, xdev + 11.4 + offsetx, ydev + 1.5 + offsety, 12, 6.5, 1.1)
                 s1 = ""
-                s1 = BlankCheckValue(dr("todoke_name2"), TypeS.TYPE_STRING)
+                s1 = BlankCheckValue(dr("todoke_name2"), TypeS.Str)
                 cld.stringLT(s1, xdev + 11.4 + offsetx, ydev + 2.5 + offsety, 11, 6.5, 0.5)
                 s1 = ""
-                s1 = BlankCheckValue(dr("todoke_name"), TypeS.TYPE_STRING) + " "
-                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.TYPE_STRING)
+                s1 = BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         s1 = s1 + "様"
                     Case "002"
@@ -1172,27 +1172,27 @@ Public Class Cpt_A5_laser_a4_b2w
                 If dr("irai_id").ToString = dr("todoke_id").ToString Then
                     Select Case dr("irai_print_kbn").ToString
                         Case "1"
-                            cld.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.TYPE_STRING),
+                            cld.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str),
                                 xdev + 11.9 + offsetx, ydev + 3.6 + offsety, 12, 2.2, 0.5)
-                            If BlankCheckValue(dr("irai_zip"), TypeS.TYPE_STRING) = "" Then
+                            If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                                 s1 = ""
                             Else
-                                s1 = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.TYPE_STRING), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.TYPE_STRING), 4)
+                                s1 = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                             End If
                             cld.stringLT(s1, xdev + 15.6 + offsetx, ydev + 3.6 + offsety, 12, 1.2, 0.5)
-                            s1 = BlankCheckValue(dr("irai_add1"), TypeS.TYPE_STRING)
-                            If BlankCheckValue(dr("irai_add2"), TypeS.TYPE_STRING).ToString <> "" Then
-                                s1 = s1 + vbNewLine + BlankCheckValue(dr("irai_add2"), TypeS.TYPE_STRING)
+                            s1 = BlankCheckValue(dr("irai_add1"), TypeS.Str)
+                            If BlankCheckValue(dr("irai_add2"), TypeS.Str).ToString <> "" Then
+                                s1 = s1 + vbNewLine + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                             End If
-                            If BlankCheckValue(dr("irai_name2"), TypeS.TYPE_STRING).ToString <> "" Then
+                            If BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString <> "" Then
                                 cld.stringLT(s1, xdev + 11.9 + offsetx, ydev + 3.9 + offsety, 11, 6, 0.7)
                             Else
                                 cld.stringLT(s1, xdev + 11.9 + offsetx, ydev + 3.9 + offsety, 11, 6, 1.1)
                             End If
-                            s1 = BlankCheckValue(dr("irai_name2"), TypeS.TYPE_STRING)
+                            s1 = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                             cld.stringLT(s1, xdev + 11.9 + offsetx, ydev + 4.6 + offsety, 11, 6, 0.4)
-                            s1 = BlankCheckValue(dr("irai_name"), TypeS.TYPE_STRING) + " "
-                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.TYPE_STRING)
+                            s1 = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                                 Case "001"
                                     s1 = s1 + "様"
                                 Case "002"
@@ -1205,50 +1205,50 @@ Public Class Cpt_A5_laser_a4_b2w
                             cld.stringLT(s1, xdev + 11.9 + offsetx, ydev + 5 + offsety, 11, 6, 0.5)
 
                         Case "2"
-                            cld.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.TYPE_STRING),
+                            cld.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str),
                                 xdev + 11.9 + offsetx, ydev + 3.6 + offsety, 12, 2.2, 0.5)
-                            If BlankCheckValue(dr("company_zip"), TypeS.TYPE_STRING) = "" Then
+                            If BlankCheckValue(dr("company_zip"), TypeS.Str) = "" Then
                                 s1 = ""
                             Else
-                                s1 = "〒" & Mid(BlankCheckValue(dr("company_zip"), TypeS.TYPE_STRING), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.TYPE_STRING), 4)
+                                s1 = "〒" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 4)
                             End If
                             cld.stringLT(s1, xdev + 15.6 + offsetx, ydev + 3.6 + offsety, 12, 1.2, 0.5)
-                            s1 = BlankCheckValue(dr("company_add1"), TypeS.TYPE_STRING)
-                            If BlankCheckValue(dr("company_add2"), TypeS.TYPE_STRING).ToString <> "" Then
-                                s1 = s1 + vbNewLine + BlankCheckValue(dr("company_add2"), TypeS.TYPE_STRING)
+                            s1 = BlankCheckValue(dr("company_add1"), TypeS.Str)
+                            If BlankCheckValue(dr("company_add2"), TypeS.Str).ToString <> "" Then
+                                s1 = s1 + vbNewLine + BlankCheckValue(dr("company_add2"), TypeS.Str)
                             End If
-                            If BlankCheckValue(dr("company_name"), TypeS.TYPE_STRING).ToString <> "" Then
+                            If BlankCheckValue(dr("company_name"), TypeS.Str).ToString <> "" Then
                                 cld.stringLT(s1, xdev + 11.9 + offsetx, ydev + 3.9 + offsety, 11, 6, 0.7)
                             Else
                                 cld.stringLT(s1, xdev + 11.9 + offsetx, ydev + 3.9 + offsety, 11, 6, 1.1)
                             End If
-                            s1 = BlankCheckValue(dr("company_name"), TypeS.TYPE_STRING)
+                            s1 = BlankCheckValue(dr("company_name"), TypeS.Str)
                             cld.stringLT(s1, xdev + 11.9 + offsetx, ydev + 4.6 + offsety, 11, 6, 0.4)
-                            s1 = BlankCheckValue(dr("daihyo_name"), TypeS.TYPE_STRING) + " "
+                            s1 = BlankCheckValue(dr("daihyo_name"), TypeS.Str) + " "
                             cld.stringLT(s1, xdev + 11.9 + offsetx, ydev + 5 + offsety, 11, 6, 0.5)
                     End Select
                 Else
-                    cld.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.TYPE_STRING),
+                    cld.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str),
                         xdev + 11.9 + offsetx, ydev + 3.6 + offsety, 12, 2.2, 0.5)
-                    If BlankCheckValue(dr("irai_zip"), TypeS.TYPE_STRING) = "" Then
+                    If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                         s1 = ""
                     Else
-                        s1 = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.TYPE_STRING), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.TYPE_STRING), 4)
+                        s1 = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                     End If
                     cld.stringLT(s1, xdev + 15.6 + offsetx, ydev + 3.6 + offsety, 12, 1.2, 0.5)
-                    s1 = BlankCheckValue(dr("irai_add1"), TypeS.TYPE_STRING)
-                    If BlankCheckValue(dr("irai_add2"), TypeS.TYPE_STRING).ToString <> "" Then
-                        s1 = s1 + vbNewLine + BlankCheckValue(dr("irai_add2"), TypeS.TYPE_STRING)
+                    s1 = BlankCheckValue(dr("irai_add1"), TypeS.Str)
+                    If BlankCheckValue(dr("irai_add2"), TypeS.Str).ToString <> "" Then
+                        s1 = s1 + vbNewLine + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                     End If
-                    If BlankCheckValue(dr("irai_name2"), TypeS.TYPE_STRING).ToString <> "" Then
+                    If BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString <> "" Then
                         cld.stringLT(s1, xdev + 11.9 + offsetx, ydev + 3.9 + offsety, 11, 6, 0.7)
                     Else
                         cld.stringLT(s1, xdev + 11.9 + offsetx, ydev + 3.9 + offsety, 11, 6, 1.1)
                     End If
-                    s1 = BlankCheckValue(dr("irai_name2"), TypeS.TYPE_STRING)
+                    s1 = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                     cld.stringLT(s1, xdev + 11.9 + offsetx, ydev + 4.6 + offsety, 11, 6, 0.4)
-                    s1 = BlankCheckValue(dr("irai_name"), TypeS.TYPE_STRING) + " "
-                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.TYPE_STRING)
+                    s1 = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                         Case "001"
                             s1 = s1 + "様"
                         Case "002"
@@ -1264,20 +1264,20 @@ Public Class Cpt_A5_laser_a4_b2w
                 '品名
                 s1 = ""
                 If dr("print_flg1").ToString = "1" Then
-                    s1 = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.TYPE_STRING) _
-                    & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.TYPE_NUMERIC_INTEGER) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.TYPE_NUMERIC_INTEGER).ToString), TypeS.TYPE_STRING)
+                    s1 = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) _
+                    & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                     cld.stringLT(s1, xdev + 11.9 + offsetx, ydev + 5.5 + offsety, 8, 5.6, 0.3)
                 End If
                 s1 = ""
                 If dr("print_flg2").ToString = "1" Then
-                    s1 = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.TYPE_STRING) _
-                    & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.TYPE_NUMERIC_INTEGER) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.TYPE_NUMERIC_INTEGER).ToString), TypeS.TYPE_STRING)
+                    s1 = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) _
+                    & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                     cld.stringLT(s1, xdev + 11.9 + offsetx, ydev + 5.8 + offsety, 8, 5.6, 0.3)
                 End If
                 s1 = ""
                 If dr("print_flg3").ToString = "1" Then
-                    s1 = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.TYPE_STRING) _
-                    & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.TYPE_NUMERIC_INTEGER) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.TYPE_NUMERIC_INTEGER).ToString), TypeS.TYPE_STRING)
+                    s1 = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) _
+                    & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                     cld.stringLT(s1, xdev + 11.9 + offsetx, ydev + 6.1 + offsety, 8, 5.6, 0.3)
                 End If
 
@@ -1289,12 +1289,12 @@ Public Class Cpt_A5_laser_a4_b2w
 
                 s1 = ""
                 If dr("tekiyo_print_kbn").ToString = "1" Then
-                    s1 = BlankCheckValue(dr("tekiyo"), TypeS.TYPE_STRING)
+                    s1 = BlankCheckValue(dr("tekiyo"), TypeS.Str)
                     cld.stringLT(s1, xdev + 11.9 + offsetx, ydev + 6.4 + offsety, 8, 5.6, 0.3)
                 End If
                 s1 = ""
                 If dr("nosi_print_kbn").ToString = "1" Then
-                    s1 = BlankCheckValue(dr("nosi"), TypeS.TYPE_STRING)
+                    s1 = BlankCheckValue(dr("nosi"), TypeS.Str)
                     cld.stringLT(s1, xdev + 11.9 + offsetx, ydev + 6.7 + offsety, 8, 5.6, 0.3)
                 End If
 
@@ -1322,9 +1322,9 @@ Public Class Cpt_A5_laser_a4_b2w
 
                 '受付日
                 If dr("ukedt_print_kbn").ToString = "1" Then
-                    cld.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.TYPE_STRING).ToString.PadLeft(4, " "c).Substring(0, 4), xdev + 18, ydev + 0.55, 8, 0.4, 0.3)
-                    cld.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.TYPE_STRING).ToString.PadLeft(2, " "c), xdev + 18.88, ydev + 0.55, 8, 0.4, 0.3)
-                    cld.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.TYPE_STRING).ToString.PadLeft(2, " "c), xdev + 19.45, ydev + 0.55, 8, 0.4, 0.3)
+                    cld.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(0, 4), xdev + 18, ydev + 0.55, 8, 0.4, 0.3)
+                    cld.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), xdev + 18.88, ydev + 0.55, 8, 0.4, 0.3)
+                    cld.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), xdev + 19.45, ydev + 0.55, 8, 0.4, 0.3)
                 End If
 
                 '配達希望日
@@ -1366,7 +1366,7 @@ Public Class Cpt_A5_laser_a4_b2w
                         cld.wakufill(xdev + 18.8, ydev + 3.3, 1.1, 0.5)
                         cld.setbrushColor(Brushes.White)
                         cld.stringCC("冷蔵", xdev + 18.7, ydev + 3.3, 1.3, 0.6, 12)
-                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                         Else
                             cld.wakufill(xdev + 9.9 + 9, ydev + 12.4, 1.1, 0.5)
                             cld.setbrushColor(Brushes.White)
@@ -1379,7 +1379,7 @@ Public Class Cpt_A5_laser_a4_b2w
                         cld.wakufill(xdev + 18.8, ydev + 3.3, 1.1, 0.5)
                         cld.setbrushColor(Brushes.White)
                         cld.stringCC("冷凍", xdev + 18.7, ydev + 3.3, 1.3, 0.6, 12)
-                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.TYPE_STRING).ToString = "1" Or showmode = "on" Then
+                        If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Or showmode = "on" Then
                         Else
                             cld.wakufill(xdev + 9.9 + 9, ydev + 12.4, 1.1, 0.5)
                             cld.setbrushColor(Brushes.White)
@@ -1397,7 +1397,7 @@ Public Class Cpt_A5_laser_a4_b2w
                 End If
 
                 s1 = ""
-                s1 = BlankCheckValue(dr("lcd"), TypeS.TYPE_STRING)
+                s1 = BlankCheckValue(dr("lcd"), TypeS.Str)
                 cld.stringLT(s1, xdev + 12.7 + offsetx, ydev + 7.65 + offsety, 7, 1, 0.3)
                 cld.stringLT("0120-01-9625", xdev + 11.7 + offsetx, ydev + 8.16 + offsety, 8, 2.2, 0.4)
 

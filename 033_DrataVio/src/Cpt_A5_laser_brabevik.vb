@@ -475,7 +475,7 @@ Public Class Cpt_A5_laser_brabevik
 
                 ' The middle pair decides the mark. 40 or more prints "B" with a small square, and
                 ' 39 or less prints "A".
-                If Convert.ToInt64(BlankCheckValue(togString2, TypeS.Int)) > 39 Then
+                If Convert.ToInt64(BlankCheckValue(togString2, TypeS.Num)) > 39 Then
 
 
 
@@ -758,13 +758,13 @@ destiny1_List0:
             ' drops the "×n" part. A non-zero total weight appends "(weightKg)". For example,
             ' quantity 2 with weight 3.0 prints as name×2(3.0Kg).
             If R("print_flg1").ToString = "1" Then
-                If BlankCheckValue(R("syohin1_juryo"), TypeS.Dec) = 0 Then
-                    toiaString = CType(BlankCheckValue(BlankCheckValue(R("syohin_name1")) & IIf(BlankCheckValue(R("Syohin_su1"), TypeS.Dec) = 0, "", "×" & BlankCheckValue(R("Syohin_su1"), TypeS.Dec).ToString)), String)
+                If BlankCheckValue(R("syohin1_juryo"), TypeS.Num) = 0 Then
+                    toiaString = CType(BlankCheckValue(BlankCheckValue(R("syohin_name1")) & IIf(BlankCheckValue(R("Syohin_su1"), TypeS.Num) = 0, "", "×" & BlankCheckValue(R("Syohin_su1"), TypeS.Num).ToString)), String)
                 Else
                     toiaString = CType(BlankCheckValue(BlankCheckValue(R("syohin_name1")) _
-                                                     & IIf(BlankCheckValue(R("Syohin_su1"), TypeS.Dec) = 0, "", "×" & BlankCheckValue(R("Syohin_su1"), TypeS.Dec).ToString) _
+                                                     & IIf(BlankCheckValue(R("Syohin_su1"), TypeS.Num) = 0, "", "×" & BlankCheckValue(R("Syohin_su1"), TypeS.Num).ToString) _
                                                      & "(" _
-                                                     & IIf(BlankCheckValue(R("syohin1_juryo"), TypeS.Dec) = 0, "", BlankCheckValue(R("syohin1_juryo"), TypeS.Dec).ToString) _
+                                                     & IIf(BlankCheckValue(R("syohin1_juryo"), TypeS.Num) = 0, "", BlankCheckValue(R("syohin1_juryo"), TypeS.Num).ToString) _
                                                      & "Kg)"), String)
 
                 End If
@@ -779,15 +779,15 @@ destiny1_List0:
             End If
             toiaString = ""
             If R("print_flg2").ToString = "1" Then
-                If BlankCheckValue(R("syohin2_juryo"), TypeS.Dec) = 0 Then
+                If BlankCheckValue(R("syohin2_juryo"), TypeS.Num) = 0 Then
                     toiaString = CType(BlankCheckValue(BlankCheckValue(R("syohin_name2")) _
-                                                     & IIf(BlankCheckValue(R("Syohin_su2"), TypeS.Dec) = 0, "", "×" & BlankCheckValue(R("Syohin_su2"), TypeS.Dec).ToString)), String)
+                                                     & IIf(BlankCheckValue(R("Syohin_su2"), TypeS.Num) = 0, "", "×" & BlankCheckValue(R("Syohin_su2"), TypeS.Num).ToString)), String)
 
                 Else
                     toiaString = CType(BlankCheckValue(BlankCheckValue(R("syohin_name2")) _
-                                                     & IIf(BlankCheckValue(R("Syohin_su2"), TypeS.Dec) = 0, "", "×" & BlankCheckValue(R("Syohin_su2"), TypeS.Dec).ToString) _
+                                                     & IIf(BlankCheckValue(R("Syohin_su2"), TypeS.Num) = 0, "", "×" & BlankCheckValue(R("Syohin_su2"), TypeS.Num).ToString) _
                                                      & "(" _
-                                                     & IIf(BlankCheckValue(R("syohin2_juryo"), TypeS.Dec) = 0, "", BlankCheckValue(R("syohin2_juryo"), TypeS.Dec).ToString) _
+                                                     & IIf(BlankCheckValue(R("syohin2_juryo"), TypeS.Num) = 0, "", BlankCheckValue(R("syohin2_juryo"), TypeS.Num).ToString) _
                                                      & "Kg)"), String)
                 End If
 
@@ -804,13 +804,13 @@ destiny1_List0:
 
             toiaString = ""
             If R("print_flg3").ToString = "1" Then
-                If BlankCheckValue(R("syohin3_juryo"), TypeS.Dec) = 0 Then
-                    toiaString = CType(BlankCheckValue(BlankCheckValue(R("syohin_name3")) & IIf(BlankCheckValue(R("Syohin_su3"), TypeS.Dec) = 0, "", "×" & BlankCheckValue(R("Syohin_su3"), TypeS.Dec).ToString)), String)
+                If BlankCheckValue(R("syohin3_juryo"), TypeS.Num) = 0 Then
+                    toiaString = CType(BlankCheckValue(BlankCheckValue(R("syohin_name3")) & IIf(BlankCheckValue(R("Syohin_su3"), TypeS.Num) = 0, "", "×" & BlankCheckValue(R("Syohin_su3"), TypeS.Num).ToString)), String)
                 Else
                     toiaString = CType(BlankCheckValue(BlankCheckValue(R("syohin_name3")) _
-                                                     & IIf(BlankCheckValue(R("Syohin_su3"), TypeS.Dec) = 0, "", "×" & BlankCheckValue(R("Syohin_su3"), TypeS.Dec).ToString) _
+                                                     & IIf(BlankCheckValue(R("Syohin_su3"), TypeS.Num) = 0, "", "×" & BlankCheckValue(R("Syohin_su3"), TypeS.Num).ToString) _
                                                      & "(" _
-                                                     & IIf(BlankCheckValue(R("syohin3_juryo"), TypeS.Dec) = 0, "", BlankCheckValue(R("syohin3_juryo"), TypeS.Dec).ToString) _
+                                                     & IIf(BlankCheckValue(R("syohin3_juryo"), TypeS.Num) = 0, "", BlankCheckValue(R("syohin3_juryo"), TypeS.Num).ToString) _
                                                      & "Kg)"), String)
 
                 End If
@@ -1153,13 +1153,13 @@ title5:
             '内容
             toiaString = ""
             If R("print_flg1").ToString = "1" Then
-                If BlankCheckValue(R("syohin1_juryo"), TypeS.Dec) = 0 Then
-                    toiaString = CType(BlankCheckValue(BlankCheckValue(R("syohin_name1")) & IIf(BlankCheckValue(R("Syohin_su1"), TypeS.Dec) = 0, "", "×" & BlankCheckValue(R("Syohin_su1"), TypeS.Dec).ToString)), String)
+                If BlankCheckValue(R("syohin1_juryo"), TypeS.Num) = 0 Then
+                    toiaString = CType(BlankCheckValue(BlankCheckValue(R("syohin_name1")) & IIf(BlankCheckValue(R("Syohin_su1"), TypeS.Num) = 0, "", "×" & BlankCheckValue(R("Syohin_su1"), TypeS.Num).ToString)), String)
                 Else
                     toiaString = CType(BlankCheckValue(BlankCheckValue(R("syohin_name1")) _
-                                                     & IIf(BlankCheckValue(R("Syohin_su1"), TypeS.Dec) = 0, "", "×" & BlankCheckValue(R("Syohin_su1"), TypeS.Dec).ToString) _
+                                                     & IIf(BlankCheckValue(R("Syohin_su1"), TypeS.Num) = 0, "", "×" & BlankCheckValue(R("Syohin_su1"), TypeS.Num).ToString) _
                                                      & "(" _
-                                                     & IIf(BlankCheckValue(R("syohin1_juryo"), TypeS.Dec) = 0, "", BlankCheckValue(R("syohin1_juryo"), TypeS.Dec).ToString) _
+                                                     & IIf(BlankCheckValue(R("syohin1_juryo"), TypeS.Num) = 0, "", BlankCheckValue(R("syohin1_juryo"), TypeS.Num).ToString) _
                                                      & "Kg)"), String)
                 End If
                 lc_class01.stringLT(toiaString, addX + 11.9, addY + 5.5, 8, 5.6, CType(0.3, Decimal))
@@ -1167,15 +1167,15 @@ title5:
             End If
             toiaString = ""
             If R("print_flg2").ToString = "1" Then
-                If BlankCheckValue(R("syohin2_juryo"), TypeS.Dec) = 0 Then
+                If BlankCheckValue(R("syohin2_juryo"), TypeS.Num) = 0 Then
                     toiaString = CType(BlankCheckValue(BlankCheckValue(R("syohin_name2")) _
-                                                     & IIf(BlankCheckValue(R("Syohin_su2"), TypeS.Dec) = 0, "", "×" & BlankCheckValue(R("Syohin_su2"), TypeS.Dec).ToString)), String)
+                                                     & IIf(BlankCheckValue(R("Syohin_su2"), TypeS.Num) = 0, "", "×" & BlankCheckValue(R("Syohin_su2"), TypeS.Num).ToString)), String)
 
                 Else
                     toiaString = CType(BlankCheckValue(BlankCheckValue(R("syohin_name2")) _
-                                                     & IIf(BlankCheckValue(R("Syohin_su2"), TypeS.Dec) = 0, "", "×" & BlankCheckValue(R("Syohin_su2"), TypeS.Dec).ToString) _
+                                                     & IIf(BlankCheckValue(R("Syohin_su2"), TypeS.Num) = 0, "", "×" & BlankCheckValue(R("Syohin_su2"), TypeS.Num).ToString) _
                                                      & "(" _
-                                                     & IIf(BlankCheckValue(R("syohin2_juryo"), TypeS.Dec) = 0, "", BlankCheckValue(R("syohin2_juryo"), TypeS.Dec).ToString) _
+                                                     & IIf(BlankCheckValue(R("syohin2_juryo"), TypeS.Num) = 0, "", BlankCheckValue(R("syohin2_juryo"), TypeS.Num).ToString) _
                                                      & "Kg)"), String)
                 End If
 
@@ -1183,13 +1183,13 @@ title5:
             End If
             toiaString = ""
             If R("print_flg3").ToString = "1" Then
-                If BlankCheckValue(R("syohin3_juryo"), TypeS.Dec) = 0 Then
-                    toiaString = CType(BlankCheckValue(BlankCheckValue(R("syohin_name3")) & IIf(BlankCheckValue(R("Syohin_su3"), TypeS.Dec) = 0, "", "×" & BlankCheckValue(R("Syohin_su3"), TypeS.Dec).ToString)), String)
+                If BlankCheckValue(R("syohin3_juryo"), TypeS.Num) = 0 Then
+                    toiaString = CType(BlankCheckValue(BlankCheckValue(R("syohin_name3")) & IIf(BlankCheckValue(R("Syohin_su3"), TypeS.Num) = 0, "", "×" & BlankCheckValue(R("Syohin_su3"), TypeS.Num).ToString)), String)
                 Else
                     toiaString = CType(BlankCheckValue(BlankCheckValue(R("syohin_name3")) _
-                                                     & IIf(BlankCheckValue(R("Syohin_su3"), TypeS.Dec) = 0, "", "×" & BlankCheckValue(R("Syohin_su3"), TypeS.Dec).ToString) _
+                                                     & IIf(BlankCheckValue(R("Syohin_su3"), TypeS.Num) = 0, "", "×" & BlankCheckValue(R("Syohin_su3"), TypeS.Num).ToString) _
                                                      & "(" _
-                                                     & IIf(BlankCheckValue(R("syohin3_juryo"), TypeS.Dec) = 0, "", BlankCheckValue(R("syohin3_juryo"), TypeS.Dec).ToString) _
+                                                     & IIf(BlankCheckValue(R("syohin3_juryo"), TypeS.Num) = 0, "", BlankCheckValue(R("syohin3_juryo"), TypeS.Num).ToString) _
                                                      & "Kg)"), String)
 
                 End If

@@ -279,21 +279,21 @@ Public Class Cpt_A5_laser_collect
                 If ds.Tables.Count > 0 Then
                     For Each dr As DataRow In ds.Tables(0).Rows
                         'プリンタタイプ「レーザー」のデータのみ取得する
-                        If BlankCheckValue(dr("prtno"), TypeS.ZeroNo_).ToString = "152" Then
+                        If BlankCheckValue(dr("prtno"), TypeS.Str).ToString = "152" Then
 
                             ' PrintPage reads these by index: 1 x, 2 y, 3 x1, 4 y1, 5 wid, 6 heig,
                             ' 7 syurui, 8 moji, 9 mojisize.
                             Dim s As String() = New String(9) {}
-                            s(0) = BlankCheckValue(dr("prtno"), TypeS.ZeroNo_).ToString
-                            s(1) = BlankCheckValue(dr("x"), TypeS.ZeroNo_).ToString
-                            s(2) = BlankCheckValue(dr("y"), TypeS.ZeroNo_).ToString
-                            s(3) = BlankCheckValue(dr("x1"), TypeS.ZeroNo_).ToString
-                            s(4) = BlankCheckValue(dr("y1"), TypeS.ZeroNo_).ToString
-                            s(5) = BlankCheckValue(dr("wid"), TypeS.ZeroNo_).ToString
-                            s(6) = BlankCheckValue(dr("heig"), TypeS.ZeroNo_).ToString
-                            s(7) = BlankCheckValue(dr("syurui"), TypeS.ZeroNo_).ToString
-                            s(8) = BlankCheckValue(dr("moji"), TypeS.ZeroNo_).ToString
-                            s(9) = BlankCheckValue(dr("mojisize"), TypeS.ZeroNo_).ToString
+                            s(0) = BlankCheckValue(dr("prtno"), TypeS.Str).ToString
+                            s(1) = BlankCheckValue(dr("x"), TypeS.Str).ToString
+                            s(2) = BlankCheckValue(dr("y"), TypeS.Str).ToString
+                            s(3) = BlankCheckValue(dr("x1"), TypeS.Str).ToString
+                            s(4) = BlankCheckValue(dr("y1"), TypeS.Str).ToString
+                            s(5) = BlankCheckValue(dr("wid"), TypeS.Str).ToString
+                            s(6) = BlankCheckValue(dr("heig"), TypeS.Str).ToString
+                            s(7) = BlankCheckValue(dr("syurui"), TypeS.Str).ToString
+                            s(8) = BlankCheckValue(dr("moji"), TypeS.Str).ToString
+                            s(9) = BlankCheckValue(dr("mojisize"), TypeS.Str).ToString
                             fixprintdata.Add(s)
                         End If
                     Next
@@ -423,7 +423,7 @@ Public Class Cpt_A5_laser_collect
             '仕訳コード
             Dim siwake_cd As String
 
-            If BlankCheckValue(dr("siwake_cd").ToString, TypeS.ZeroNo_) = "" Then
+            If BlankCheckValue(dr("siwake_cd").ToString, TypeS.Str) = "" Then
                 siwake_cd = ""
             Else
                 ' siwake_cd must be at least 7 characters, because Substring(1, 6) keeps
@@ -480,23 +480,23 @@ Public Class Cpt_A5_laser_collect
             wv_tel = ""
 
             'Front
-            o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.ZeroNo_), wk_startx + 1.6, wk_starty + 1.7, 11, 3.5, 0.5)
+            o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str), wk_startx + 1.6, wk_starty + 1.7, 11, 3.5, 0.5)
 
             'Back
-            o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.ZeroNo_), wk_startx + 1.6, wk_starty + 1.7 + 7.9, 10, 3.5, 0.5)
+            o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str), wk_startx + 1.6, wk_starty + 1.7 + 7.9, 10, 3.5, 0.5)
             ' Second back copy, shifted 9.8 right of the first. The +7.9 row offset and the
             ' right-hand shift recur for every back field.
-            o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.ZeroNo_), wk_startx + 1.6 + 9.8, wk_starty + 1.77 + 7.9, 9, 3.5, 0.5)
+            o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str), wk_startx + 1.6 + 9.8, wk_starty + 1.77 + 7.9, 9, 3.5, 0.5)
 
             '郵便番号印刷
 
             'Front
-            If BlankCheckValue(dr("todoke_zip"), TypeS.ZeroNo_) = "" Then
+            If BlankCheckValue(dr("todoke_zip"), TypeS.Str) = "" Then
                 wv_zip = ""
             Else
                 ' Mid tolerates short values. '9999999' prints as "〒999-9999", while a 3-character
                 ' zip prints "〒xxx-".
-                wv_zip = "〒" & Mid(CStr(BlankCheckValue(dr("todoke_zip"), TypeS.ZeroNo_)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("todoke_zip"), TypeS.ZeroNo_)), 4)
+                wv_zip = "〒" & Mid(CStr(BlankCheckValue(dr("todoke_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("todoke_zip"), TypeS.Str)), 4)
             End If
 
             o_cpl_A5.stringLT(wv_zip, wk_startx + 5.2, wk_starty + 1.7, 11, 2, 0.5)
@@ -505,19 +505,19 @@ Public Class Cpt_A5_laser_collect
             o_cpl_A5.stringLT(wv_zip, wk_startx + 5.7, wk_starty + 1.7 + 7.9, 10, 2, 0.5)
             o_cpl_A5.stringLT(wv_zip, wk_startx + 5.2 + 9.1, wk_starty + 1.77 + 7.9, 9, 2, 0.5)
 
-            wv_addr = BlankCheckValue(dr("todoke_add1"), TypeS.ZeroNo_) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.ZeroNo_)
+            wv_addr = BlankCheckValue(dr("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.Str)
             o_cpl_A5.stringLT(wv_addr, wk_startx + 1.6, wk_starty + 2.1, 11, 5, 1)
             o_cpl_A5.stringLT(wv_addr, wk_startx + 1.6, wk_starty + 2.1 + 7.9, 10, 7, 0.8)
             o_cpl_A5.stringLT(wv_addr, wk_startx + 1.6 + 9.8, wk_starty + 2.1 + 7.9, 10, 4, 0.8)
 
-            wv_addr = BlankCheckValue(dr("todoke_name2"), TypeS.ZeroNo_)
+            wv_addr = BlankCheckValue(dr("todoke_name2"), TypeS.Str)
             o_cpl_A5.stringLT(wv_addr, wk_startx + 1.6, wk_starty + 3.1, 11, 5, 0.5)
             o_cpl_A5.stringLT(wv_addr, wk_startx + 1.6, wk_starty + 2.9 + 7.9, 10, 7, 0.4)
             o_cpl_A5.stringLT(wv_addr, wk_startx + 1.6 + 9.8, wk_starty + 2.9 + 7.9, 10, 5.5, 0.4)
 
-            wv_addr = BlankCheckValue(dr("todoke_name"), TypeS.ZeroNo_) + " "
+            wv_addr = BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
             ' Blank or unknown keisyo codes fall back to 様, the same as 001.
-            Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.ZeroNo_)
+            Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     wv_addr = wv_addr + "様"
                 Case "002"
@@ -543,32 +543,32 @@ Public Class Cpt_A5_laser_collect
                 Select Case dr("irai_print_kbn").ToString
                     Case "1"
                         '依頼主情報印刷
-                        o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.ZeroNo_), wk_startx + 1.9, wk_starty + 4.15, 10, 2.2, 0.3)
-                        o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.ZeroNo_), wk_startx + 1.9, wk_starty + 4.2 + 7.4, 10, 2.2, 0.3)
-                        o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.ZeroNo_), wk_startx + 1.9 + 10, wk_starty + 4.2 + 7.4, 10, 2.2, 0.3)
+                        o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), wk_startx + 1.9, wk_starty + 4.15, 10, 2.2, 0.3)
+                        o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), wk_startx + 1.9, wk_starty + 4.2 + 7.4, 10, 2.2, 0.3)
+                        o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), wk_startx + 1.9 + 10, wk_starty + 4.2 + 7.4, 10, 2.2, 0.3)
 
-                        If BlankCheckValue(dr("irai_zip"), TypeS.ZeroNo_) = "" Then
+                        If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                             wv_zip = ""
                         Else
-                            wv_zip = "〒" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.ZeroNo_)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.ZeroNo_)), 4)
+                            wv_zip = "〒" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.Str)), 4)
                         End If
 
                         o_cpl_A5.stringLT(wv_zip, wk_startx + 5.4, wk_starty + 4.15, 10, 1.2, 0.3)
                         o_cpl_A5.stringLT(wv_zip, wk_startx + 5.4, wk_starty + 4.2 + 7.4, 10, 1.2, 0.3)
                         o_cpl_A5.stringLT(wv_zip, wk_startx + 5.4 + 9, wk_starty + 4.2 + 7.4, 10, 1.2, 0.3)
 
-                        wv_addr = BlankCheckValue(dr("irai_add1"), TypeS.ZeroNo_) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.ZeroNo_)
+                        wv_addr = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                         o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9, wk_starty + 4.45, 10, 5, 0.6)
                         o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9, wk_starty + 4.5 + 7.4, 10, 7, 0.6)
                         o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9 + 10, wk_starty + 4.5 + 7.4, 10, 6, 0.5)
 
-                        wv_addr = BlankCheckValue(dr("irai_name2"), TypeS.ZeroNo_)
+                        wv_addr = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                         o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9, wk_starty + 5.05, 10, 5, 0.3)
                         o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9, wk_starty + 5.1 + 7.4, 10, 7, 0.3)
                         o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9 + 10, wk_starty + 5.01 + 7.4, 10, 6, 0.3)
 
-                        wv_addr = BlankCheckValue(dr("irai_name"), TypeS.ZeroNo_) + " "
-                        Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.ZeroNo_)
+                        wv_addr = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 wv_addr = wv_addr + "様"
                             Case "002"
@@ -587,31 +587,31 @@ Public Class Cpt_A5_laser_collect
                     Case "2"
                         '当社情報印刷 
                         '依頼主情報印刷
-                        o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.ZeroNo_), wk_startx + 1.9, wk_starty + 4.15, 10, 2.2, 0.3)
-                        o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.ZeroNo_), wk_startx + 1.9, wk_starty + 4.2 + 7.4, 10, 2.2, 0.3)
-                        o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.ZeroNo_), wk_startx + 1.9 + 10, wk_starty + 4.2 + 7.4, 10, 2.2, 0.3)
+                        o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str), wk_startx + 1.9, wk_starty + 4.15, 10, 2.2, 0.3)
+                        o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str), wk_startx + 1.9, wk_starty + 4.2 + 7.4, 10, 2.2, 0.3)
+                        o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str), wk_startx + 1.9 + 10, wk_starty + 4.2 + 7.4, 10, 2.2, 0.3)
 
-                        If BlankCheckValue(dr("company_zip"), TypeS.ZeroNo_) = "" Then
+                        If BlankCheckValue(dr("company_zip"), TypeS.Str) = "" Then
                             wv_zip = ""
                         Else
-                            wv_zip = "〒" & Mid(CStr(BlankCheckValue(dr("company_zip"), TypeS.ZeroNo_)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("company_zip"), TypeS.ZeroNo_)), 4)
+                            wv_zip = "〒" & Mid(CStr(BlankCheckValue(dr("company_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("company_zip"), TypeS.Str)), 4)
                         End If
 
                         o_cpl_A5.stringLT(wv_zip, wk_startx + 5.4, wk_starty + 4.15, 10, 1.2, 0.3)
                         o_cpl_A5.stringLT(wv_zip, wk_startx + 5.4, wk_starty + 4.2 + 7.4, 10, 1.2, 0.3)
                         o_cpl_A5.stringLT(wv_zip, wk_startx + 5.4 + 9, wk_starty + 4.2 + 7.4, 10, 1.2, 0.3)
 
-                        wv_addr = BlankCheckValue(dr("company_add1"), TypeS.ZeroNo_) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.ZeroNo_)
+                        wv_addr = BlankCheckValue(dr("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Str)
                         o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9, wk_starty + 4.45, 10, 5, 0.6)
                         o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9, wk_starty + 4.5 + 7.4, 10, 7, 0.6)
                         o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9 + 10, wk_starty + 4.5 + 7.4, 10, 6, 0.5)
 
-                        wv_addr = BlankCheckValue(dr("company_name"), TypeS.ZeroNo_)
+                        wv_addr = BlankCheckValue(dr("company_name"), TypeS.Str)
                         o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9, wk_starty + 5.05, 10, 5, 0.3)
                         o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9, wk_starty + 5.1 + 7.4, 10, 7, 0.3)
                         o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9 + 10, wk_starty + 5.01 + 7.4, 10, 6, 0.3)
 
-                        wv_addr = BlankCheckValue(dr("daihyo_name"), TypeS.ZeroNo_) + " "
+                        wv_addr = BlankCheckValue(dr("daihyo_name"), TypeS.Str) + " "
                         o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9, wk_starty + 5.35, 10, 5, 0.3)
                         o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9, wk_starty + 5.4 + 7.4, 10, 7, 0.3)
                         o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9 + 10, wk_starty + 5.25 + 7.4, 10, 6, 0.3)
@@ -621,32 +621,32 @@ Public Class Cpt_A5_laser_collect
             Else
                 'エラーの場合 
                 '依頼主情報印刷
-                o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.ZeroNo_), wk_startx + 1.9, wk_starty + 4.15, 10, 2.2, 0.3)
-                o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.ZeroNo_), wk_startx + 1.9, wk_starty + 4.2 + 7.4, 10, 2.2, 0.3)
-                o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.ZeroNo_), wk_startx + 1.9 + 10, wk_starty + 4.2 + 7.4, 10, 2.2, 0.3)
+                o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), wk_startx + 1.9, wk_starty + 4.15, 10, 2.2, 0.3)
+                o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), wk_startx + 1.9, wk_starty + 4.2 + 7.4, 10, 2.2, 0.3)
+                o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), wk_startx + 1.9 + 10, wk_starty + 4.2 + 7.4, 10, 2.2, 0.3)
 
-                If BlankCheckValue(dr("irai_zip"), TypeS.ZeroNo_) = "" Then
+                If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                     wv_zip = ""
                 Else
-                    wv_zip = "〒" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.ZeroNo_)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.ZeroNo_)), 4)
+                    wv_zip = "〒" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.Str)), 4)
                 End If
 
                 o_cpl_A5.stringLT(wv_zip, wk_startx + 5.4, wk_starty + 4.15, 10, 1.2, 0.3)
                 o_cpl_A5.stringLT(wv_zip, wk_startx + 5.4, wk_starty + 4.2 + 7.4, 10, 1.2, 0.3)
                 o_cpl_A5.stringLT(wv_zip, wk_startx + 5.4 + 9, wk_starty + 4.2 + 7.4, 10, 1.2, 0.3)
 
-                wv_addr = BlankCheckValue(dr("irai_add1"), TypeS.ZeroNo_) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.ZeroNo_)
+                wv_addr = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                 o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9, wk_starty + 4.45, 10, 5, 0.6)
                 o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9, wk_starty + 4.5 + 7.4, 10, 7, 0.6)
                 o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9 + 10, wk_starty + 4.5 + 7.4, 10, 6, 0.5)
 
-                wv_addr = BlankCheckValue(dr("irai_name2"), TypeS.ZeroNo_)
+                wv_addr = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                 o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9, wk_starty + 5.05, 10, 5, 0.3)
                 o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9, wk_starty + 5.1 + 7.4, 10, 7, 0.3)
                 o_cpl_A5.stringLT(wv_addr, wk_startx + 1.9 + 10, wk_starty + 5.01 + 7.4, 10, 6, 0.3)
 
-                wv_addr = BlankCheckValue(dr("irai_name"), TypeS.ZeroNo_) + " "
-                Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.ZeroNo_)
+                wv_addr = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                     Case "001"
                         wv_addr = wv_addr + "様"
                     Case "002"
@@ -667,7 +667,7 @@ Public Class Cpt_A5_laser_collect
             If dr("print_flg1").ToString = "1" Then
                 ' A quantity of 0 or blank (BLank0_) omits " × n", so a name with 9999 prints
                 ' "name × 9999". print_flg must be exactly "1".
-                wv_string = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.ZeroNo_) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.BLank0_) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.BLank0_).ToString), TypeS.ZeroNo_)
+                wv_string = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                 o_cpl_A5.stringLT(wv_string, wk_startx + 1.9, wk_starty + 5.7, 10, 4, 0.45)
                 o_cpl_A5.stringLT(wv_string, wk_startx + 1.9, wk_starty + 5.7 + 7.4, 8, 7, 0.2)
                 o_cpl_A5.stringLT(wv_string, wk_startx + 1.9 + 10, wk_starty + 5.55 + 7.4, 8, 6, 0.2)
@@ -676,7 +676,7 @@ Public Class Cpt_A5_laser_collect
             '品名2印刷 
             wv_string = ""
             If dr("print_flg2").ToString = "1" Then
-                wv_string = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.ZeroNo_) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.BLank0_) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.BLank0_).ToString), TypeS.ZeroNo_)
+                wv_string = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                 o_cpl_A5.stringLT(wv_string, wk_startx + 1.9, wk_starty + 6.1, 10, 4, 0.45)
                 o_cpl_A5.stringLT(wv_string, wk_startx + 1.9, wk_starty + 5.9 + 7.4, 8, 7, 0.2)
                 o_cpl_A5.stringLT(wv_string, wk_startx + 1.9 + 10, wk_starty + 5.75 + 7.4, 8, 6, 0.2)
@@ -687,7 +687,7 @@ Public Class Cpt_A5_laser_collect
             wv_string = ""
 
             If dr("print_flg3").ToString = "1" Then
-                wv_string = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.ZeroNo_) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.BLank0_) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.BLank0_).ToString), TypeS.ZeroNo_)
+                wv_string = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                 o_cpl_A5.stringLT(wv_string, wk_startx + 1.9, wk_starty + 6.5, 10, 4, 0.45)
                 o_cpl_A5.stringLT(wv_string, wk_startx + 1.9, wk_starty + 6.1 + 7.4, 8, 7, 0.2)
                 o_cpl_A5.stringLT(wv_string, wk_startx + 1.9 + 10, wk_starty + 5.95 + 7.4, 8, 6, 0.2)
@@ -696,21 +696,21 @@ Public Class Cpt_A5_laser_collect
             '摘要印刷
             wv_string = ""
             If dr("tekiyo_print_kbn").ToString = "1" Then
-                wv_string = BlankCheckValue(dr("tekiyo"), TypeS.ZeroNo_)
+                wv_string = BlankCheckValue(dr("tekiyo"), TypeS.Str)
                 o_cpl_A5.stringLT(wv_string, wk_startx + 1.9, wk_starty + 6.95, 10, 2.6, 0.6)
             End If
 
             '熨斗印刷
             wv_string = ""
             If dr("nosi_print_kbn").ToString = "1" Then
-                wv_string = BlankCheckValue(dr("nosi"), TypeS.ZeroNo_)
+                wv_string = BlankCheckValue(dr("nosi"), TypeS.Str)
                 o_cpl_A5.stringLT(wv_string, wk_startx + 1.9, wk_starty + 7.55, 10, 2.6, 0.3)
             End If
 
 
             ' toiawase must be empty or at least 12 characters, because the 4-4-4 split throws on
             ' anything between. Example: '111111111111' prints "1111-1111-1111".
-            wv_toiawase = BlankCheckValue(dr("toiawase"), TypeS.ZeroNo_)
+            wv_toiawase = BlankCheckValue(dr("toiawase"), TypeS.Str)
 
             If wv_toiawase <> "" Then
                 'Front
@@ -741,22 +741,22 @@ Public Class Cpt_A5_laser_collect
             If dr("ukedt_print_kbn").ToString = "1" Then
 
                 '年
-                o_cpl_A5.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.ZeroNo_).ToString.PadLeft(4, " "c).Substring(2, 2), wk_startx + 9.1, wk_starty + 1.7, 8, 0.4, 0.3)
+                o_cpl_A5.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), wk_startx + 9.1, wk_starty + 1.7, 8, 0.4, 0.3)
 
                 '月
-                o_cpl_A5.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.ZeroNo_).ToString.PadLeft(2, " "c), wk_startx + 9.8, wk_starty + 1.7, 8, 0.4, 0.3)
+                o_cpl_A5.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), wk_startx + 9.8, wk_starty + 1.7, 8, 0.4, 0.3)
 
                 '日
-                o_cpl_A5.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.ZeroNo_).ToString.PadLeft(2, " "c), wk_startx + 10.3, wk_starty + 1.7, 8, 0.4, 0.3)
+                o_cpl_A5.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), wk_startx + 10.3, wk_starty + 1.7, 8, 0.4, 0.3)
 
                 '年
-                o_cpl_A5.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.ZeroNo_).ToString.PadLeft(4, " "c).Substring(2, 2), wk_startx + 9.1, wk_starty + 1.7 + 7.9, 8, 0.4, 0.3)
+                o_cpl_A5.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), wk_startx + 9.1, wk_starty + 1.7 + 7.9, 8, 0.4, 0.3)
 
                 '月
-                o_cpl_A5.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.ZeroNo_).ToString.PadLeft(2, " "c), wk_startx + 9.8, wk_starty + 1.7 + 7.9, 8, 0.4, 0.3)
+                o_cpl_A5.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), wk_startx + 9.8, wk_starty + 1.7 + 7.9, 8, 0.4, 0.3)
 
                 '日
-                o_cpl_A5.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.ZeroNo_).ToString.PadLeft(2, " "c), wk_startx + 10.3, wk_starty + 1.7 + 7.9, 8, 0.4, 0.3)
+                o_cpl_A5.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), wk_startx + 10.3, wk_starty + 1.7 + 7.9, 8, 0.4, 0.3)
 
             End If
 
@@ -867,7 +867,7 @@ Public Class Cpt_A5_laser_collect
 
             'LCD/Fronnt
             wv_lcd = ""
-            wv_lcd = BlankCheckValue(dr("lcd"), TypeS.ZeroNo_)
+            wv_lcd = BlankCheckValue(dr("lcd"), TypeS.Str)
             o_cpl_A5.stringLT(wv_lcd, wk_startx + 2.7, wk_starty + 8.2, 7, 1, 0.3)
             'Back
             o_cpl_A5.stringLT(wv_lcd, wk_startx + 9.9, wk_starty + 8.43 + 5.2, 7, 1, 0.3)
@@ -878,27 +878,27 @@ Public Class Cpt_A5_laser_collect
             tdt = System.DateTime.Today.AddDays(29)
             o_cpl_A5.stringLT(tdt.Year.ToString.Substring(2, 2) + "年" + tdt.Month.ToString("00") + "月" + tdt.Day.ToString("00") + "日迄", wk_startx + 3.3, wk_starty + 7.9, 7, 2.2, 0.4)
 
-            o_cpl_A5.stringLC("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.ZeroNo_), wk_startx + 11.5, wk_starty + 0.7, 12, 6.5, 0.5)
+            o_cpl_A5.stringLC("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str), wk_startx + 11.5, wk_starty + 0.7, 12, 6.5, 0.5)
 
             wv_addr = ""
-            If BlankCheckValue(dr("todoke_zip"), TypeS.ZeroNo_) = "" Then
+            If BlankCheckValue(dr("todoke_zip"), TypeS.Str) = "" Then
                 wv_addr = ""
             Else
-                wv_addr = "〒" & Mid(CStr(BlankCheckValue(dr("todoke_zip"), TypeS.ZeroNo_)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("todoke_zip"), TypeS.ZeroNo_)), 4)
+                wv_addr = "〒" & Mid(CStr(BlankCheckValue(dr("todoke_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("todoke_zip"), TypeS.Str)), 4)
             End If
             o_cpl_A5.stringLC(wv_addr, wk_startx + 11.5, wk_starty + 1.1, 12, 6.5, 0.5)
 
             wv_addr = ""
-            wv_addr = BlankCheckValue(dr("todoke_add1"), TypeS.ZeroNo_) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.ZeroNo_)
+            wv_addr = BlankCheckValue(dr("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.Str)
             o_cpl_A5.stringLT(wv_addr, wk_startx + 11.5, wk_starty + 1.5, 12, 6.5, 1.6)
 
             wv_addr = ""
-            wv_addr = BlankCheckValue(dr("todoke_name2"), TypeS.ZeroNo_)
+            wv_addr = BlankCheckValue(dr("todoke_name2"), TypeS.Str)
             o_cpl_A5.stringLT(wv_addr, wk_startx + 11.5, wk_starty + 3, 11, 6.5, 0.5)
 
             wv_addr = ""
-            wv_addr = BlankCheckValue(dr("todoke_name"), TypeS.ZeroNo_) + " "
-            Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.ZeroNo_)
+            wv_addr = BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
+            Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     wv_addr = wv_addr + "様"
                 Case "002"
@@ -919,24 +919,24 @@ Public Class Cpt_A5_laser_collect
                 Select Case dr("irai_print_kbn").ToString
                     Case "1"
                         '依頼主情報印刷
-                        o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.ZeroNo_), wk_startx + 11.9, wk_starty + 4.05, 11, 2.2, 0.5)
+                        o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), wk_startx + 11.9, wk_starty + 4.05, 11, 2.2, 0.5)
 
-                        If BlankCheckValue(dr("irai_zip"), TypeS.ZeroNo_) = "" Then
+                        If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                             wv_zip = ""
                         Else
-                            wv_zip = "〒" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.ZeroNo_)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.ZeroNo_)), 4)
+                            wv_zip = "〒" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.Str)), 4)
                         End If
 
                         o_cpl_A5.stringLT(wv_zip, wk_startx + 15.6, wk_starty + 4.05, 11, 1.2, 0.5)
 
-                        wv_addr = BlankCheckValue(dr("irai_add1"), TypeS.ZeroNo_) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.ZeroNo_)
+                        wv_addr = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                         o_cpl_A5.stringLT(wv_addr, wk_startx + 11.9, wk_starty + 4.35, 11, 6, 0.7)
 
-                        wv_addr = BlankCheckValue(dr("irai_name2"), TypeS.ZeroNo_)
+                        wv_addr = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                         o_cpl_A5.stringLT(wv_addr, wk_startx + 11.9, wk_starty + 5.04, 11, 6, 0.4)
 
-                        wv_addr = BlankCheckValue(dr("irai_name"), TypeS.ZeroNo_) + " "
-                        Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.ZeroNo_)
+                        wv_addr = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 wv_addr = wv_addr + "様"
                             Case "002"
@@ -951,22 +951,22 @@ Public Class Cpt_A5_laser_collect
                     Case "2"
                         '当社情報印刷 
                         '依頼主情報印刷
-                        o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.ZeroNo_), wk_startx + 11.9, wk_starty + 4.05, 11, 2.2, 0.5)
+                        o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str), wk_startx + 11.9, wk_starty + 4.05, 11, 2.2, 0.5)
 
-                        If BlankCheckValue(dr("company_zip"), TypeS.ZeroNo_) = "" Then
+                        If BlankCheckValue(dr("company_zip"), TypeS.Str) = "" Then
                             wv_zip = ""
                         Else
-                            wv_zip = "〒" & Mid(CStr(BlankCheckValue(dr("company_zip"), TypeS.ZeroNo_)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("company_zip"), TypeS.ZeroNo_)), 4)
+                            wv_zip = "〒" & Mid(CStr(BlankCheckValue(dr("company_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("company_zip"), TypeS.Str)), 4)
                         End If
                         o_cpl_A5.stringLT(wv_zip, wk_startx + 15.6, wk_starty + 4.05, 11, 1.2, 0.5)
 
-                        wv_addr = BlankCheckValue(dr("company_add1"), TypeS.ZeroNo_) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.ZeroNo_)
+                        wv_addr = BlankCheckValue(dr("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Str)
                         o_cpl_A5.stringLT(wv_addr, wk_startx + 11.9, wk_starty + 4.35, 11, 6, 0.7)
 
-                        wv_addr = BlankCheckValue(dr("company_name"), TypeS.ZeroNo_)
+                        wv_addr = BlankCheckValue(dr("company_name"), TypeS.Str)
                         o_cpl_A5.stringLT(wv_addr, wk_startx + 11.9, wk_starty + 5.04, 11, 6, 0.4)
 
-                        wv_addr = BlankCheckValue(dr("daihyo_name"), TypeS.ZeroNo_) + " "
+                        wv_addr = BlankCheckValue(dr("daihyo_name"), TypeS.Str) + " "
                         o_cpl_A5.stringLT(wv_addr, wk_startx + 11.9, wk_starty + 5.43, 11, 6, 0.4)
 
                 End Select
@@ -974,23 +974,23 @@ Public Class Cpt_A5_laser_collect
             Else
                 'エラーの場合 
                 '依頼主情報印刷
-                o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.ZeroNo_), wk_startx + 11.9, wk_starty + 4.05, 11, 2.2, 0.5)
+                o_cpl_A5.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), wk_startx + 11.9, wk_starty + 4.05, 11, 2.2, 0.5)
 
-                If BlankCheckValue(dr("irai_zip"), TypeS.ZeroNo_) = "" Then
+                If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                     wv_zip = ""
                 Else
-                    wv_zip = "〒" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.ZeroNo_)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.ZeroNo_)), 4)
+                    wv_zip = "〒" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.Str)), 4)
                 End If
                 o_cpl_A5.stringLT(wv_zip, wk_startx + 15.6, wk_starty + 4.05, 11, 1.2, 0.5)
 
-                wv_addr = BlankCheckValue(dr("irai_add1"), TypeS.ZeroNo_) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.ZeroNo_)
+                wv_addr = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                 o_cpl_A5.stringLT(wv_addr, wk_startx + 11.9, wk_starty + 4.35, 11, 6, 0.7)
 
-                wv_addr = BlankCheckValue(dr("irai_name2"), TypeS.ZeroNo_)
+                wv_addr = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                 o_cpl_A5.stringLT(wv_addr, wk_startx + 11.9, wk_starty + 5.04, 11, 6, 0.4)
 
-                wv_addr = BlankCheckValue(dr("irai_name"), TypeS.ZeroNo_) + " "
-                Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.ZeroNo_)
+                wv_addr = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                     Case "001"
                         wv_addr = wv_addr + "様"
                     Case "002"
@@ -1007,14 +1007,14 @@ Public Class Cpt_A5_laser_collect
             '品名１印刷
             wv_string = ""
             If dr("print_flg1").ToString = "1" Then
-                wv_string = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.ZeroNo_) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.BLank0_) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.BLank0_).ToString), TypeS.ZeroNo_)
+                wv_string = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                 o_cpl_A5.stringLT(wv_string, wk_startx + 11.9, wk_starty + 5.8, 8, 5.6, 0.25)
             End If
 
             '品名2印刷 
             wv_string = ""
             If dr("print_flg2").ToString = "1" Then
-                wv_string = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.ZeroNo_) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.BLank0_) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.BLank0_).ToString), TypeS.ZeroNo_)
+                wv_string = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                 o_cpl_A5.stringLT(wv_string, wk_startx + 11.9, wk_starty + 6.04, 8, 5.6, 0.25)
             End If
 
@@ -1022,21 +1022,21 @@ Public Class Cpt_A5_laser_collect
             wv_string = ""
 
             If dr("print_flg3").ToString = "1" Then
-                wv_string = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.ZeroNo_) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.BLank0_) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.BLank0_).ToString), TypeS.ZeroNo_)
+                wv_string = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                 o_cpl_A5.stringLT(wv_string, wk_startx + 11.9, wk_starty + 6.29, 8, 5.6, 0.25)
             End If
 
             '摘要印刷
             wv_string = ""
             If dr("tekiyo_print_kbn").ToString = "1" Then
-                wv_string = BlankCheckValue(dr("tekiyo"), TypeS.ZeroNo_)
+                wv_string = BlankCheckValue(dr("tekiyo"), TypeS.Str)
                 o_cpl_A5.stringLT(wv_string, wk_startx + 11.9, wk_starty + 6.6, 8, 5.6, 0.3)
             End If
 
             '熨斗印刷
             wv_string = ""
             If dr("nosi_print_kbn").ToString = "1" Then
-                wv_string = BlankCheckValue(dr("nosi"), TypeS.ZeroNo_)
+                wv_string = BlankCheckValue(dr("nosi"), TypeS.Str)
                 o_cpl_A5.stringLT(wv_string, wk_startx + 11.9, wk_starty + 6.9, 8, 5.6, 0.3)
             End If
 
@@ -1069,13 +1069,13 @@ Public Class Cpt_A5_laser_collect
 
                 ' PadLeft(4) keeps Substring(2, 2) from throwing on short values, so '5' becomes '
                 ' 5' and prints " 5".
-                o_cpl_A5.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.ZeroNo_).ToString.PadLeft(4, " "c).Substring(2, 2), wk_startx + 18.1, wk_starty + 0.6, 8, 0.4, 0.3)
+                o_cpl_A5.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), wk_startx + 18.1, wk_starty + 0.6, 8, 0.4, 0.3)
 
                 '月
-                o_cpl_A5.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.ZeroNo_).ToString.PadLeft(2, " "c), wk_startx + 18.8, wk_starty + 0.6, 8, 0.4, 0.3)
+                o_cpl_A5.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), wk_startx + 18.8, wk_starty + 0.6, 8, 0.4, 0.3)
 
                 '日
-                o_cpl_A5.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.ZeroNo_).ToString.PadLeft(2, " "c), wk_startx + 19.35, wk_starty + 0.6, 8, 0.4, 0.3)
+                o_cpl_A5.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), wk_startx + 19.35, wk_starty + 0.6, 8, 0.4, 0.3)
 
             End If
 
@@ -1147,7 +1147,7 @@ Public Class Cpt_A5_laser_collect
 
             'LCD/back
             wv_lcd = ""
-            wv_lcd = BlankCheckValue(dr("lcd"), TypeS.ZeroNo_)
+            wv_lcd = BlankCheckValue(dr("lcd"), TypeS.Str)
             o_cpl_A5.stringLT(wv_lcd, wk_startx + 12.7, wk_starty + 7.55, 7, 1, 0.3)
 
             '代行TEL/back

@@ -235,20 +235,20 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                     ' added before the failure stay in fixprintdata.
                     For Each drimg In dt.Tables(0).Rows
                         ' Only rows whose prtno is "238" are kept.
-                        If BlankCheckValue(drimg("prtno"), TypeS.String_type).ToString = "238" Then
+                        If BlankCheckValue(drimg("prtno"), TypeS.Str).ToString = "238" Then
                             ' Layout of each entry: 0 prtno, 1 x, 2 y, 3 x1, 4 y1, 5 wid, 6 heig,
                             ' 7 syurui, 8 moji, 9 mojisize.
                             Dim ar(9) As String
-                            ar(0) = BlankCheckValue(drimg("prtno"), TypeS.String_type).ToString
-                            ar(1) = BlankCheckValue(drimg("x"), TypeS.String_type).ToString
-                            ar(2) = BlankCheckValue(drimg("y"), TypeS.String_type).ToString
-                            ar(3) = BlankCheckValue(drimg("x1"), TypeS.String_type).ToString
-                            ar(4) = BlankCheckValue(drimg("y1"), TypeS.String_type).ToString
-                            ar(5) = BlankCheckValue(drimg("wid"), TypeS.String_type).ToString
-                            ar(6) = BlankCheckValue(drimg("heig"), TypeS.String_type).ToString
-                            ar(7) = BlankCheckValue(drimg("syurui"), TypeS.String_type).ToString
-                            ar(8) = BlankCheckValue(drimg("moji"), TypeS.String_type).ToString
-                            ar(9) = BlankCheckValue(drimg("mojisize"), TypeS.String_type).ToString
+                            ar(0) = BlankCheckValue(drimg("prtno"), TypeS.Str).ToString
+                            ar(1) = BlankCheckValue(drimg("x"), TypeS.Str).ToString
+                            ar(2) = BlankCheckValue(drimg("y"), TypeS.Str).ToString
+                            ar(3) = BlankCheckValue(drimg("x1"), TypeS.Str).ToString
+                            ar(4) = BlankCheckValue(drimg("y1"), TypeS.Str).ToString
+                            ar(5) = BlankCheckValue(drimg("wid"), TypeS.Str).ToString
+                            ar(6) = BlankCheckValue(drimg("heig"), TypeS.Str).ToString
+                            ar(7) = BlankCheckValue(drimg("syurui"), TypeS.Str).ToString
+                            ar(8) = BlankCheckValue(drimg("moji"), TypeS.Str).ToString
+                            ar(9) = BlankCheckValue(drimg("mojisize"), TypeS.Str).ToString
                             fixprintdata.Add(ar)
 
 
@@ -338,7 +338,7 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                 Dim bookstr As String
                 ' A non-empty siwake_cd must have at least 7 characters, because characters 2 to 7
                 ' are taken below.
-                If BlankCheckValue(r("siwake_cd").ToString, TypeS.String_type) = "" Then
+                If BlankCheckValue(r("siwake_cd").ToString, TypeS.Str) = "" Then
                     bookstr = ""
 
                 Else
@@ -382,36 +382,36 @@ Public Class Cpt_A5_laser_collect_a4_b2w
 
                 ' Most fields are drawn three times: once in the main block, once 7.9 units lower,
                 ' and once 7.9 units lower and about 10 units to the right.
-                li.stringLT("TEL." & BlankCheckValue(r("todoke_tel"), TypeS.String_type), m_art_x + 1.6, m_art_y + 1.7, 11, 35 / 10, 5 / 10)
-                li.stringLT("TEL." & BlankCheckValue(r("todoke_tel"), TypeS.String_type), m_art_x + 1.6, m_art_y + 1.7 + 7.9, 10, 35 / 10, 5 / 10)
-                li.stringLT("TEL." & BlankCheckValue(r("todoke_tel"), TypeS.String_type), m_art_x + 1.7 + 9.9, m_art_y + 1.73 + 7.9, 9, 35 / 10, 5 / 10)
+                li.stringLT("TEL." & BlankCheckValue(r("todoke_tel"), TypeS.Str), m_art_x + 1.6, m_art_y + 1.7, 11, 35 / 10, 5 / 10)
+                li.stringLT("TEL." & BlankCheckValue(r("todoke_tel"), TypeS.Str), m_art_x + 1.6, m_art_y + 1.7 + 7.9, 10, 35 / 10, 5 / 10)
+                li.stringLT("TEL." & BlankCheckValue(r("todoke_tel"), TypeS.Str), m_art_x + 1.7 + 9.9, m_art_y + 1.73 + 7.9, 9, 35 / 10, 5 / 10)
 
 
-                If BlankCheckValue(r("todoke_zip"), TypeS.String_type) = "" Then
+                If BlankCheckValue(r("todoke_zip"), TypeS.Str) = "" Then
                     lcd = ""
                 Else
                     ' A zip is split after its third character, for example "1234567" as
                     ' "〒123-4567". Mid tolerates a shorter value.
-                    lcd = "〒" & Mid(BlankCheckValue(r("todoke_zip"), TypeS.String_type), 1, 3) & "-" & Mid(BlankCheckValue(r("todoke_zip"), TypeS.String_type), 4)
+                    lcd = "〒" & Mid(BlankCheckValue(r("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(r("todoke_zip"), TypeS.Str), 4)
                 End If
                 li.stringLT(lcd, m_art_x + 5.2, m_art_y + 1.7, 11, 2, 5 / 10)
                 li.stringLT(lcd, m_art_x + 5.7, m_art_y + 1.7 + 7.9, 10, 2, 5 / 10)
                 li.stringLT(lcd, m_art_x + 5.4 + 9.05, m_art_y + 1.73 + 7.9, 9, 2, 5 / 10)
 
-                lcd = BlankCheckValue(r("todoke_add1"), TypeS.String_type) & vbCrLf & BlankCheckValue(r("todoke_add2"), TypeS.String_type)
+                lcd = BlankCheckValue(r("todoke_add1"), TypeS.Str) & vbCrLf & BlankCheckValue(r("todoke_add2"), TypeS.Str)
                 li.stringLT(lcd, m_art_x + 1.6, m_art_y + 2.1, 12, 5, 1.0)
                 li.stringLT(lcd, m_art_x + 1.6, m_art_y + 2.1 + 7.9, 10, 7, 8 / 10)
                 li.stringLT(lcd, m_art_x + 1.7 + 9.9, m_art_y + 2.05 + 7.9, 10, 4, 8 / 10)
 
-                lcd = BlankCheckValue(r("todoke_name2"), TypeS.String_type)
+                lcd = BlankCheckValue(r("todoke_name2"), TypeS.Str)
                 li.stringLT(lcd, m_art_x + 1.6, m_art_y + 3.1, 11, 5, 5 / 10)
                 li.stringLT(lcd, m_art_x + 1.6, m_art_y + 2.9 + 7.9, 10, 7, 4 / 10)
                 li.stringLT(lcd, m_art_x + 1.7 + 9.9, m_art_y + 2.85 + 7.9, 10, 55 / 10, 4 / 10)
 
                 ' A space separates the name from the honorific: 001 gives 様, 002 gives 御中, 003
                 ' gives 先生, and any other or empty code falls back to 様.
-                lcd = BlankCheckValue(r("todoke_name"), TypeS.String_type) & " "
-                Select Case BlankCheckValue(r("todoke_keisyo"), TypeS.String_type)
+                lcd = BlankCheckValue(r("todoke_name"), TypeS.Str) & " "
+                Select Case BlankCheckValue(r("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         lcd = lcd & "様"
                     Case "002"
@@ -435,28 +435,28 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                     '依頼主と届先が同一の場合
                     Select Case r("irai_print_kbn").ToString
                         Case "1"
-                            li.stringLT("TEL." & BlankCheckValue(r("irai_tel"), TypeS.String_type), m_art_x + 1.9, m_art_y + 4.1, 10, 22 / 10, 3 / 10)
-                            li.stringLT("TEL." & BlankCheckValue(r("irai_tel"), TypeS.String_type), m_art_x + 1.9, m_art_y + 4.2 + 7.4, 10, 22 / 10, 3 / 10)
-                            li.stringLT("TEL." & BlankCheckValue(r("irai_tel"), TypeS.String_type), m_art_x + 1.95 + 10, m_art_y + 4.09 + 7.4, 10, 22 / 10, 3 / 10)
-                            If BlankCheckValue(r("irai_zip"), TypeS.String_type) = "" Then
+                            li.stringLT("TEL." & BlankCheckValue(r("irai_tel"), TypeS.Str), m_art_x + 1.9, m_art_y + 4.1, 10, 22 / 10, 3 / 10)
+                            li.stringLT("TEL." & BlankCheckValue(r("irai_tel"), TypeS.Str), m_art_x + 1.9, m_art_y + 4.2 + 7.4, 10, 22 / 10, 3 / 10)
+                            li.stringLT("TEL." & BlankCheckValue(r("irai_tel"), TypeS.Str), m_art_x + 1.95 + 10, m_art_y + 4.09 + 7.4, 10, 22 / 10, 3 / 10)
+                            If BlankCheckValue(r("irai_zip"), TypeS.Str) = "" Then
                                 lcd = ""
                             Else
-                                lcd = "〒" & Mid(BlankCheckValue(r("irai_zip"), TypeS.String_type), 1, 3) & "-" & Mid(BlankCheckValue(r("irai_zip"), TypeS.String_type), 4)
+                                lcd = "〒" & Mid(BlankCheckValue(r("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(r("irai_zip"), TypeS.Str), 4)
                             End If
                             li.stringLT(lcd, m_art_x + 5.4, m_art_y + 4.1, 10, 12 / 10, 3 / 10)
                             li.stringLT(lcd, m_art_x + 5.4, m_art_y + 4.2 + 7.4, 10, 12 / 10, 3 / 10)
                             li.stringLT(lcd, m_art_x + 5.45 + 9, m_art_y + 4.09 + 7.4, 10, 12 / 10, 3 / 10)
-                            lcd = BlankCheckValue(r("irai_add1"), TypeS.String_type) & vbCrLf & BlankCheckValue(r("irai_add2"), TypeS.String_type)
+                            lcd = BlankCheckValue(r("irai_add1"), TypeS.Str) & vbCrLf & BlankCheckValue(r("irai_add2"), TypeS.Str)
                             li.stringLT(lcd, m_art_x + 1.9, m_art_y + 4.4, 10, 45 / 10, 6 / 10)
                             li.stringLT(lcd, m_art_x + 1.9, m_art_y + 4.4 + 7.45, 10, 7, 6 / 10)
                             li.stringLT(lcd, m_art_x + 1.95 + 10, m_art_y + 4.39 + 7.4, 10, 48 / 10, 5 / 10)
-                            lcd = BlankCheckValue(r("irai_name2"), TypeS.String_type)
+                            lcd = BlankCheckValue(r("irai_name2"), TypeS.Str)
                             li.stringLT(lcd, m_art_x + 1.9, m_art_y + 5.0, 10, 45 / 10, 3 / 10)
                             li.stringLT(lcd, m_art_x + 1.9, m_art_y + 5.0 + 7.4, 10, 7, 3 / 10)
                             li.stringLT(lcd, m_art_x + 1.95 + 10, m_art_y + 5.0 + 7.3, 10, 48 / 10, 3 / 10)
 
-                            lcd = BlankCheckValue(r("irai_name"), TypeS.String_type) & " "
-                            Select Case BlankCheckValue(r("irai_keisyo"), TypeS.String_type)
+                            lcd = BlankCheckValue(r("irai_name"), TypeS.Str) & " "
+                            Select Case BlankCheckValue(r("irai_keisyo"), TypeS.Str)
                                 Case "001"
                                     lcd = lcd & "様"
                                 Case "002"
@@ -470,29 +470,29 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                             li.stringLT(lcd, m_art_x + 1.9, m_art_y + 5.3 + 7.4, 10, 7, 3 / 10)
                             li.stringLT(lcd, m_art_x + 1.95 + 10, m_art_y + 5.24 + 7.3, 10, 5, 3 / 10)
                         Case "2"
-                            li.stringLT("TEL." & BlankCheckValue(r("company_tel"), TypeS.String_type), m_art_x + 1.9, m_art_y + 4.1, 10, 22 / 10, 3 / 10)
-                            li.stringLT("TEL." & BlankCheckValue(r("company_tel"), TypeS.String_type), m_art_x + 1.9, m_art_y + 4.2 + 7.4, 10, 22 / 10, 3 / 10)
-                            li.stringLT("TEL." & BlankCheckValue(r("company_tel"), TypeS.String_type), m_art_x + 1.95 + 10, m_art_y + 4.09 + 7.4, 10, 22 / 10, 3 / 10)
-                            If BlankCheckValue(r("company_zip"), TypeS.String_type) = "" Then
+                            li.stringLT("TEL." & BlankCheckValue(r("company_tel"), TypeS.Str), m_art_x + 1.9, m_art_y + 4.1, 10, 22 / 10, 3 / 10)
+                            li.stringLT("TEL." & BlankCheckValue(r("company_tel"), TypeS.Str), m_art_x + 1.9, m_art_y + 4.2 + 7.4, 10, 22 / 10, 3 / 10)
+                            li.stringLT("TEL." & BlankCheckValue(r("company_tel"), TypeS.Str), m_art_x + 1.95 + 10, m_art_y + 4.09 + 7.4, 10, 22 / 10, 3 / 10)
+                            If BlankCheckValue(r("company_zip"), TypeS.Str) = "" Then
                                 lcd = ""
                             Else
-                                lcd = "〒" & Mid(BlankCheckValue(r("company_zip"), TypeS.String_type), 1, 3) & "-" & Mid(BlankCheckValue(r("company_zip"), TypeS.String_type), 4)
+                                lcd = "〒" & Mid(BlankCheckValue(r("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(r("company_zip"), TypeS.Str), 4)
                             End If
                             li.stringLT(lcd, m_art_x + 5.4, m_art_y + 4.1, 10, 12 / 10, 3 / 10)
                             li.stringLT(lcd, m_art_x + 5.4, m_art_y + 4.2 + 7.4, 10, 12 / 10, 3 / 10)
                             li.stringLT(lcd, m_art_x + 5.45 + 9, m_art_y + 4.09 + 7.4, 10, 12 / 10, 3 / 10)
-                            lcd = BlankCheckValue(r("company_add1"), TypeS.String_type) & vbCrLf & BlankCheckValue(r("company_add2"), TypeS.String_type)
+                            lcd = BlankCheckValue(r("company_add1"), TypeS.Str) & vbCrLf & BlankCheckValue(r("company_add2"), TypeS.Str)
                             li.stringLT(lcd, m_art_x + 1.9, m_art_y + 4.4, 10, 45 / 10, 6 / 10)
                             li.stringLT(lcd, m_art_x + 1.9, m_art_y + 4.4 + 7.45, 10, 7, 6 / 10)
                             li.stringLT(lcd, m_art_x + 1.95 + 10, m_art_y + 4.39 + 7.4, 10, 48 / 10, 5 / 10)
 
 
-                            lcd = BlankCheckValue(r("company_name"), TypeS.String_type)
+                            lcd = BlankCheckValue(r("company_name"), TypeS.Str)
                             li.stringLT(lcd, m_art_x + 1.9, m_art_y + 5.0, 10, 45 / 10, 3 / 10)
                             li.stringLT(lcd, m_art_x + 1.9, m_art_y + 5.0 + 7.4, 10, 7, 3 / 10)
                             li.stringLT(lcd, m_art_x + 1.95 + 10, m_art_y + 5.0 + 7.3, 10, 48 / 10, 3 / 10)
 
-                            lcd = BlankCheckValue(r("daihyo_name"), TypeS.String_type) & " "
+                            lcd = BlankCheckValue(r("daihyo_name"), TypeS.Str) & " "
                             li.stringLT(lcd, m_art_x + 1.9, m_art_y + 5.3, 10, 5, 3 / 10)
                             li.stringLT(lcd, m_art_x + 1.9, m_art_y + 5.3 + 7.4, 10, 7, 3 / 10)
                             li.stringLT(lcd, m_art_x + 1.95 + 10, m_art_y + 5.24 + 7.3, 10, 5, 3 / 10)
@@ -500,31 +500,31 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                     End Select
                 Else
                     '届先
-                    li.stringLT("TEL." & BlankCheckValue(r("irai_tel"), TypeS.String_type), m_art_x + 1.9, m_art_y + 4.1, 10, 22 / 10, 3 / 10)
-                    li.stringLT("TEL." & BlankCheckValue(r("irai_tel"), TypeS.String_type), m_art_x + 1.9, m_art_y + 4.2 + 7.4, 10, 22 / 10, 3 / 10)
-                    li.stringLT("TEL." & BlankCheckValue(r("irai_tel"), TypeS.String_type), m_art_x + 1.95 + 10, m_art_y + 4.09 + 7.4, 10, 22 / 10, 3 / 10)
+                    li.stringLT("TEL." & BlankCheckValue(r("irai_tel"), TypeS.Str), m_art_x + 1.9, m_art_y + 4.1, 10, 22 / 10, 3 / 10)
+                    li.stringLT("TEL." & BlankCheckValue(r("irai_tel"), TypeS.Str), m_art_x + 1.9, m_art_y + 4.2 + 7.4, 10, 22 / 10, 3 / 10)
+                    li.stringLT("TEL." & BlankCheckValue(r("irai_tel"), TypeS.Str), m_art_x + 1.95 + 10, m_art_y + 4.09 + 7.4, 10, 22 / 10, 3 / 10)
 
-                    If BlankCheckValue(r("irai_zip"), TypeS.String_type) = "" Then
+                    If BlankCheckValue(r("irai_zip"), TypeS.Str) = "" Then
                         lcd = ""
                     Else
-                        lcd = "〒" & Mid(BlankCheckValue(r("irai_zip"), TypeS.String_type), 1, 3) & "-" & Mid(BlankCheckValue(r("irai_zip"), TypeS.String_type), 4)
+                        lcd = "〒" & Mid(BlankCheckValue(r("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(r("irai_zip"), TypeS.Str), 4)
                     End If
                     li.stringLT(lcd, m_art_x + 5.4, m_art_y + 4.1, 10, 12 / 10, 3 / 10)
                     li.stringLT(lcd, m_art_x + 5.4, m_art_y + 4.2 + 7.4, 10, 12 / 10, 3 / 10)
                     li.stringLT(lcd, m_art_x + 5.45 + 9, m_art_y + 4.09 + 7.4, 10, 12 / 10, 3 / 10)
 
-                    lcd = BlankCheckValue(r("irai_add1"), TypeS.String_type) & vbCrLf & BlankCheckValue(r("irai_add2"), TypeS.String_type)
+                    lcd = BlankCheckValue(r("irai_add1"), TypeS.Str) & vbCrLf & BlankCheckValue(r("irai_add2"), TypeS.Str)
                     li.stringLT(lcd, m_art_x + 1.9, m_art_y + 4.4, 10, 45 / 10, 6 / 10)
                     li.stringLT(lcd, m_art_x + 1.9, m_art_y + 4.4 + 7.45, 10, 7, 6 / 10)
                     li.stringLT(lcd, m_art_x + 1.95 + 10, m_art_y + 4.39 + 7.4, 10, 48 / 10, 5 / 10)
 
-                    lcd = BlankCheckValue(r("irai_name2"), TypeS.String_type)
+                    lcd = BlankCheckValue(r("irai_name2"), TypeS.Str)
                     li.stringLT(lcd, m_art_x + 1.9, m_art_y + 5.0, 10, 45 / 10, 3 / 10)
                     li.stringLT(lcd, m_art_x + 1.9, m_art_y + 5.0 + 7.4, 10, 7, 3 / 10)
                     li.stringLT(lcd, m_art_x + 1.95 + 10, m_art_y + 5.0 + 7.3, 10, 48 / 10, 3 / 10)
 
-                    lcd = BlankCheckValue(r("irai_name"), TypeS.String_type) & " "
-                    Select Case BlankCheckValue(r("irai_keisyo"), TypeS.String_type)
+                    lcd = BlankCheckValue(r("irai_name"), TypeS.Str) & " "
+                    Select Case BlankCheckValue(r("irai_keisyo"), TypeS.Str)
                         Case "001"
                             lcd = lcd & "様"
                         Case "002"
@@ -545,7 +545,7 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                 ' A quantity of 0 prints the name alone. Otherwise " × n" is appended, for example
                 ' "ABC × 2".
                 If r("print_flg1").ToString = "1" Then
-                    lcd = BlankCheckValue(BlankCheckValue(r("syohin_name1"), TypeS.String_type) & IIf(BlankCheckValue(r("Syohin_su1"), TypeS.No_type) = 0, "", " × " & BlankCheckValue(r("Syohin_su1"), TypeS.No_type).ToString), TypeS.String_type)
+                    lcd = BlankCheckValue(BlankCheckValue(r("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(r("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(r("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                     li.stringLT(lcd, m_art_x + 1.9, m_art_y + 5.7, 10, 4, 45 / 100)
                     li.stringLT(lcd, m_art_x + 1.9, m_art_y + 5.6 + 7.4, 8, 7, 2 / 10)
                     li.stringLT(lcd, m_art_x + 1.95 + 10, m_art_y + 5.52 + 7.3, 8, 6, 2 / 10)
@@ -555,7 +555,7 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                 '商品２
                 lcd = ""
                 If r("print_flg2").ToString = "1" Then
-                    lcd = BlankCheckValue(BlankCheckValue(r("syohin_name2"), TypeS.String_type) & IIf(BlankCheckValue(r("Syohin_su2"), TypeS.No_type) = 0, "", " × " & BlankCheckValue(r("Syohin_su2"), TypeS.No_type).ToString), TypeS.String_type)
+                    lcd = BlankCheckValue(BlankCheckValue(r("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(r("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(r("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                     li.stringLT(lcd, m_art_x + 1.9, m_art_y + 6.1, 10, 4, 45 / 100)
                     li.stringLT(lcd, m_art_x + 1.9, m_art_y + 5.8 + 7.4, 8, 7, 2 / 10)
                     li.stringLT(lcd, m_art_x + 1.95 + 10, m_art_y + 5.73 + 7.3, 8, 6, 2 / 10)
@@ -564,7 +564,7 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                 '商品３
                 lcd = ""
                 If r("print_flg3").ToString = "1" Then
-                    lcd = BlankCheckValue(BlankCheckValue(r("syohin_name3"), TypeS.String_type) & IIf(BlankCheckValue(r("Syohin_su3"), TypeS.No_type) = 0, "", " × " & BlankCheckValue(r("Syohin_su3"), TypeS.No_type).ToString), TypeS.String_type)
+                    lcd = BlankCheckValue(BlankCheckValue(r("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(r("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(r("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                     li.stringLT(lcd, m_art_x + 1.9, m_art_y + 6.5, 10, 4, 45 / 100)
                     li.stringLT(lcd, m_art_x + 1.9, m_art_y + 6.0 + 7.4, 8, 7, 2 / 10)
                     li.stringLT(lcd, m_art_x + 1.95 + 10, m_art_y + 5.92 + 7.3, 8, 6, 2 / 10)
@@ -573,17 +573,17 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                 '摘要
                 lcd = ""
                 If r("tekiyo_print_kbn").ToString = "1" Then
-                    lcd = BlankCheckValue(r("tekiyo"), TypeS.String_type)
+                    lcd = BlankCheckValue(r("tekiyo"), TypeS.Str)
                     li.stringLT(lcd, m_art_x + 1.9, m_art_y + 6.93, 10, 26 / 10, 6 / 10)
                 End If
 
                 lcd = ""
                 If r("nosi_print_kbn").ToString = "1" Then
-                    lcd = BlankCheckValue(r("nosi"), TypeS.String_type)
+                    lcd = BlankCheckValue(r("nosi"), TypeS.Str)
                     li.stringLT(lcd, m_art_x + 1.9, m_art_y + 7.53, 10, 26 / 10, 3 / 10)
                 End If
                 '問合せ
-                Dim Toiawase As String = BlankCheckValue(r("toiawase"), TypeS.String_type)
+                Dim Toiawase As String = BlankCheckValue(r("toiawase"), TypeS.Str)
                 ' A non-empty toiawase must have at least 12 characters. It is shown as 4-4-4, and
                 ' a shorter value throws outside any Try and ends the page.
                 If Not Toiawase = "" Then
@@ -611,12 +611,12 @@ Public Class Cpt_A5_laser_collect_a4_b2w
 
                     ' The year is left-padded to 4 characters before its last two are taken, so a
                     ' short or empty value does not make Substring fail.
-                    li.stringLT(BlankCheckValue(r("ukedt_yy"), TypeS.String_type).ToString.PadLeft(4, " ").Substring(2, 2), m_art_x + 9.1, m_art_y + 1.63, 8, 4 / 10, 3 / 10)
-                    li.stringLT(BlankCheckValue(r("ukedt_mm"), TypeS.String_type).ToString.PadLeft(2, " "), m_art_x + 9.81, m_art_y + 1.63, 8, 4 / 10, 3 / 10)
-                    li.stringLT(BlankCheckValue(r("ukedt_dd"), TypeS.String_type).ToString.PadLeft(2, " "), m_art_x + 10.4, m_art_y + 1.63, 8, 4 / 10, 3 / 10)
-                    li.stringLT(BlankCheckValue(r("ukedt_yy"), TypeS.String_type).ToString.PadLeft(4, " ").Substring(2, 2), m_art_x + 9.1, m_art_y + 1.65 + 7.9, 8, 4 / 10, 3 / 10)
-                    li.stringLT(BlankCheckValue(r("ukedt_mm"), TypeS.String_type).ToString.PadLeft(2, " "), m_art_x + 9.81, m_art_y + 1.65 + 7.9, 8, 4 / 10, 3 / 10)
-                    li.stringLT(BlankCheckValue(r("ukedt_dd"), TypeS.String_type).ToString.PadLeft(2, " "), m_art_x + 10.4, m_art_y + 1.65 + 7.9, 8, 4 / 10, 3 / 10)
+                    li.stringLT(BlankCheckValue(r("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " ").Substring(2, 2), m_art_x + 9.1, m_art_y + 1.63, 8, 4 / 10, 3 / 10)
+                    li.stringLT(BlankCheckValue(r("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "), m_art_x + 9.81, m_art_y + 1.63, 8, 4 / 10, 3 / 10)
+                    li.stringLT(BlankCheckValue(r("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "), m_art_x + 10.4, m_art_y + 1.63, 8, 4 / 10, 3 / 10)
+                    li.stringLT(BlankCheckValue(r("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " ").Substring(2, 2), m_art_x + 9.1, m_art_y + 1.65 + 7.9, 8, 4 / 10, 3 / 10)
+                    li.stringLT(BlankCheckValue(r("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "), m_art_x + 9.81, m_art_y + 1.65 + 7.9, 8, 4 / 10, 3 / 10)
+                    li.stringLT(BlankCheckValue(r("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "), m_art_x + 10.4, m_art_y + 1.65 + 7.9, 8, 4 / 10, 3 / 10)
 
                 End If
 
@@ -736,7 +736,7 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                 lcd = ""
 
 
-                lcd = BlankCheckValue(r("lcd"), TypeS.String_type)
+                lcd = BlankCheckValue(r("lcd"), TypeS.Str)
                 li.stringLT(lcd, m_art_x + 27 / 10.0, m_art_y + (812 / 100.0), 7, 1, 0.3)
                 li.stringLT(lcd, m_art_x + (990.0 / 100.0), m_art_y + 8.4 + 5.2, 7, 1, 0.3)
 
@@ -753,24 +753,24 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                 ' From 11.6 units (116 mm) to the right starts the right-hand section of the
                 ' label, which repeats the recipient, sender, products, dates and marks at their
                 ' own positions.
-                li.stringLC("TEL." & BlankCheckValue(r("todoke_tel"), TypeS.String_type), m_art_x + 11.6, m_art_y + 0.65, 12, 65 / 10, 5 / 10)
+                li.stringLC("TEL." & BlankCheckValue(r("todoke_tel"), TypeS.Str), m_art_x + 11.6, m_art_y + 0.65, 12, 65 / 10, 5 / 10)
                 lcd = ""
 
-                If BlankCheckValue(r("todoke_zip"), TypeS.String_type) = "" Then
+                If BlankCheckValue(r("todoke_zip"), TypeS.Str) = "" Then
                     lcd = ""
                 Else
-                    lcd = "〒" & Mid(BlankCheckValue(r("todoke_zip"), TypeS.String_type), 1, 3) & "-" & Mid(BlankCheckValue(r("todoke_zip"), TypeS.String_type), 4)
+                    lcd = "〒" & Mid(BlankCheckValue(r("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(r("todoke_zip"), TypeS.Str), 4)
                 End If
                 li.stringLC(lcd, m_art_x + 11.6, m_art_y + 1.05, 12, 65 / 10, 5 / 10)
                 lcd = ""
-                lcd = BlankCheckValue(r("todoke_add1"), TypeS.String_type) & vbCrLf & BlankCheckValue(r("todoke_add2"), TypeS.String_type)
+                lcd = BlankCheckValue(r("todoke_add1"), TypeS.Str) & vbCrLf & BlankCheckValue(r("todoke_add2"), TypeS.Str)
                 li.stringLT(lcd, m_art_x + 11.6, m_art_y + 1.45, 12, 65 / 10, 16 / 10)
                 lcd = ""
-                lcd = BlankCheckValue(r("todoke_name2"), TypeS.String_type)
+                lcd = BlankCheckValue(r("todoke_name2"), TypeS.Str)
                 li.stringLT(lcd, m_art_x + 11.6, m_art_y + 2.95, 11, 65 / 10, 5 / 10)
                 lcd = ""
-                lcd = BlankCheckValue(r("todoke_name"), TypeS.String_type) & " "
-                Select Case BlankCheckValue(r("todoke_keisyo"), TypeS.String_type)
+                lcd = BlankCheckValue(r("todoke_name"), TypeS.Str) & " "
+                Select Case BlankCheckValue(r("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         lcd = lcd & "様"
                     Case "002"
@@ -790,22 +790,22 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                     '依頼主と届先が同一の場合
                     Select Case r("irai_print_kbn").ToString
                         Case "1"
-                            li.stringLT("TEL." & BlankCheckValue(r("irai_tel"), TypeS.String_type), m_art_x + 12.07, m_art_y + 3.93, 11, 22 / 10, 5 / 10)
-                            If BlankCheckValue(r("irai_zip"), TypeS.String_type) = "" Then
+                            li.stringLT("TEL." & BlankCheckValue(r("irai_tel"), TypeS.Str), m_art_x + 12.07, m_art_y + 3.93, 11, 22 / 10, 5 / 10)
+                            If BlankCheckValue(r("irai_zip"), TypeS.Str) = "" Then
                                 lcd = ""
                             Else
-                                lcd = "〒" & Mid(BlankCheckValue(r("irai_zip"), TypeS.String_type), 1, 3) & "-" & Mid(BlankCheckValue(r("irai_zip"), TypeS.String_type), 4)
+                                lcd = "〒" & Mid(BlankCheckValue(r("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(r("irai_zip"), TypeS.Str), 4)
                             End If
 
                             li.stringLT(lcd, m_art_x + 15.77, m_art_y + 3.93, 11, 12 / 10, 5 / 10)
-                            lcd = BlankCheckValue(r("irai_add1"), TypeS.String_type) & vbCrLf & BlankCheckValue(r("irai_add2"), TypeS.String_type)
+                            lcd = BlankCheckValue(r("irai_add1"), TypeS.Str) & vbCrLf & BlankCheckValue(r("irai_add2"), TypeS.Str)
                             li.stringLT(lcd, m_art_x + 12.07, m_art_y + 4.23, 11, 6, 7 / 10)
 
-                            lcd = BlankCheckValue(r("irai_name2"), TypeS.String_type)
+                            lcd = BlankCheckValue(r("irai_name2"), TypeS.Str)
                             li.stringLT(lcd, m_art_x + 12.07, m_art_y + 4.93, 11, 6, 4 / 10)
 
-                            lcd = BlankCheckValue(r("irai_name"), TypeS.String_type) & " "
-                            Select Case BlankCheckValue(r("irai_keisyo"), TypeS.String_type)
+                            lcd = BlankCheckValue(r("irai_name"), TypeS.Str) & " "
+                            Select Case BlankCheckValue(r("irai_keisyo"), TypeS.Str)
                                 Case "001"
                                     lcd = lcd & "様"
                                 Case "002"
@@ -817,42 +817,42 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                             End Select
                             li.stringLT(lcd, m_art_x + 12.07, m_art_y + 5.33, 11, 6, 4 / 10)
                         Case "2"
-                            li.stringLT("TEL." & BlankCheckValue(r("company_tel"), TypeS.String_type), m_art_x + 12.05, m_art_y + 3.93, 11, 22 / 10, 5 / 10)
-                            If BlankCheckValue(r("company_zip"), TypeS.String_type) = "" Then
+                            li.stringLT("TEL." & BlankCheckValue(r("company_tel"), TypeS.Str), m_art_x + 12.05, m_art_y + 3.93, 11, 22 / 10, 5 / 10)
+                            If BlankCheckValue(r("company_zip"), TypeS.Str) = "" Then
                                 lcd = ""
                             Else
-                                lcd = "〒" & Mid(BlankCheckValue(r("company_zip"), TypeS.String_type), 1, 3) & "-" & Mid(BlankCheckValue(r("company_zip"), TypeS.String_type), 4)
+                                lcd = "〒" & Mid(BlankCheckValue(r("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(r("company_zip"), TypeS.Str), 4)
                             End If
 
                             li.stringLT(lcd, m_art_x + 15.77, m_art_y + 3.93, 11, 12 / 10, 5 / 10)
-                            lcd = BlankCheckValue(r("company_add1"), TypeS.String_type) & vbCrLf & BlankCheckValue(r("company_add2"), TypeS.String_type)
+                            lcd = BlankCheckValue(r("company_add1"), TypeS.Str) & vbCrLf & BlankCheckValue(r("company_add2"), TypeS.Str)
                             li.stringLT(lcd, m_art_x + 12.07, m_art_y + 4.23, 11, 6, 7 / 10)
 
-                            lcd = BlankCheckValue(r("company_name"), TypeS.String_type)
+                            lcd = BlankCheckValue(r("company_name"), TypeS.Str)
                             li.stringLT(lcd, m_art_x + 12.07, m_art_y + 4.93, 11, 6, 4 / 10)
 
-                            lcd = BlankCheckValue(r("daihyo_name"), TypeS.String_type) & " "
+                            lcd = BlankCheckValue(r("daihyo_name"), TypeS.Str) & " "
                             li.stringLT(lcd, m_art_x + 12.07, m_art_y + 5.33, 11, 6, 4 / 10)
 
                     End Select
                 Else
                     '届先
-                    li.stringLT("TEL." & BlankCheckValue(r("irai_tel"), TypeS.String_type), m_art_x + 12.07, m_art_y + 3.93, 11, 22 / 10, 5 / 10)
-                    If BlankCheckValue(r("irai_zip"), TypeS.String_type) = "" Then
+                    li.stringLT("TEL." & BlankCheckValue(r("irai_tel"), TypeS.Str), m_art_x + 12.07, m_art_y + 3.93, 11, 22 / 10, 5 / 10)
+                    If BlankCheckValue(r("irai_zip"), TypeS.Str) = "" Then
                         lcd = ""
                     Else
-                        lcd = "〒" & Mid(BlankCheckValue(r("irai_zip"), TypeS.String_type), 1, 3) & "-" & Mid(BlankCheckValue(r("irai_zip"), TypeS.String_type), 4)
+                        lcd = "〒" & Mid(BlankCheckValue(r("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(r("irai_zip"), TypeS.Str), 4)
                     End If
 
                     li.stringLT(lcd, m_art_x + 15.77, m_art_y + 3.93, 11, 12 / 10, 5 / 10)
-                    lcd = BlankCheckValue(r("irai_add1"), TypeS.String_type) & vbCrLf & BlankCheckValue(r("irai_add2"), TypeS.String_type)
+                    lcd = BlankCheckValue(r("irai_add1"), TypeS.Str) & vbCrLf & BlankCheckValue(r("irai_add2"), TypeS.Str)
                     li.stringLT(lcd, m_art_x + 12.07, m_art_y + 4.23, 11, 6, 7 / 10)
 
-                    lcd = BlankCheckValue(r("irai_name2"), TypeS.String_type)
+                    lcd = BlankCheckValue(r("irai_name2"), TypeS.Str)
                     li.stringLT(lcd, m_art_x + 12.07, m_art_y + 4.93, 11, 6, 4 / 10)
 
-                    lcd = BlankCheckValue(r("irai_name"), TypeS.String_type) & " "
-                    Select Case BlankCheckValue(r("irai_keisyo"), TypeS.String_type)
+                    lcd = BlankCheckValue(r("irai_name"), TypeS.Str) & " "
+                    Select Case BlankCheckValue(r("irai_keisyo"), TypeS.Str)
                         Case "001"
                             lcd = lcd & "様"
                         Case "002"
@@ -868,19 +868,19 @@ Public Class Cpt_A5_laser_collect_a4_b2w
 
                 lcd = ""
                 If r("print_flg1").ToString = "1" Then
-                    lcd = BlankCheckValue(BlankCheckValue(r("syohin_name1"), TypeS.String_type) & IIf(BlankCheckValue(r("Syohin_su1"), TypeS.No_type) = 0, "", " × " & BlankCheckValue(r("Syohin_su1"), TypeS.No_type).ToString), TypeS.String_type)
+                    lcd = BlankCheckValue(BlankCheckValue(r("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(r("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(r("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                     li.stringLT(lcd, m_art_x + 12.07, m_art_y + 5.7, 8, 56 / 10, 25 / 100)
                 End If
                 lcd = ""
 
                 If r("print_flg2").ToString = "1" Then
-                    lcd = BlankCheckValue(BlankCheckValue(r("syohin_name2"), TypeS.String_type) & IIf(BlankCheckValue(r("Syohin_su2"), TypeS.No_type) = 0, "", " × " & BlankCheckValue(r("Syohin_su2"), TypeS.No_type).ToString), TypeS.String_type)
+                    lcd = BlankCheckValue(BlankCheckValue(r("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(r("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(r("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                     li.stringLT(lcd, m_art_x + 12.07, m_art_y + 5.94, 8, 56 / 10, 25 / 100)
                 End If
                 lcd = ""
 
                 If r("print_flg3").ToString = "1" Then
-                    lcd = BlankCheckValue(BlankCheckValue(r("syohin_name3"), TypeS.String_type) & IIf(BlankCheckValue(r("Syohin_su3"), TypeS.No_type) = 0, "", " × " & BlankCheckValue(r("Syohin_su3"), TypeS.No_type).ToString), TypeS.String_type)
+                    lcd = BlankCheckValue(BlankCheckValue(r("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(r("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(r("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                     li.stringLT(lcd, m_art_x + 12.07, m_art_y + 6.19, 8, 56 / 10, 25 / 100)
                 End If
 
@@ -888,14 +888,14 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                 lcd = ""
 
                 If r("tekiyo_print_kbn").ToString = "1" Then
-                    lcd = BlankCheckValue(r("tekiyo"), TypeS.String_type)
+                    lcd = BlankCheckValue(r("tekiyo"), TypeS.Str)
                     li.stringLT(lcd, m_art_x + 12.07, m_art_y + 6.45, 8, 56 / 10, 3 / 10)
                 End If
                 lcd = ""
 
 
                 If r("nosi_print_kbn").ToString = "1" Then
-                    lcd = BlankCheckValue(r("nosi"), TypeS.String_type)
+                    lcd = BlankCheckValue(r("nosi"), TypeS.Str)
                     li.stringLT(lcd, m_art_x + 12.07, m_art_y + 6.75, 8, 56 / 10, 3 / 10)
                 End If
 
@@ -917,9 +917,9 @@ Public Class Cpt_A5_laser_collect_a4_b2w
 
                 If r("ukedt_print_kbn").ToString = "1" Then
 
-                    li.stringLT(BlankCheckValue(r("ukedt_yy"), TypeS.String_type).ToString.PadLeft(4, " ").Substring(2, 2), m_art_x + 18.2, m_art_y + 0.5, 8, 4 / 10, 3 / 10)
-                    li.stringLT(BlankCheckValue(r("ukedt_mm"), TypeS.String_type).ToString.PadLeft(2, " "), m_art_x + 18.9, m_art_y + 0.5, 8, 4 / 10, 3 / 10)
-                    li.stringLT(BlankCheckValue(r("ukedt_dd"), TypeS.String_type).ToString.PadLeft(2, " "), m_art_x + 19.5, m_art_y + 0.5, 8, 4 / 10, 3 / 10)
+                    li.stringLT(BlankCheckValue(r("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " ").Substring(2, 2), m_art_x + 18.2, m_art_y + 0.5, 8, 4 / 10, 3 / 10)
+                    li.stringLT(BlankCheckValue(r("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "), m_art_x + 18.9, m_art_y + 0.5, 8, 4 / 10, 3 / 10)
+                    li.stringLT(BlankCheckValue(r("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "), m_art_x + 19.5, m_art_y + 0.5, 8, 4 / 10, 3 / 10)
                 End If
 
                 If r("haitatu_print_kbn").ToString = "1" Then
@@ -989,7 +989,7 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                 End If
                 lcd = ""
 
-                lcd = BlankCheckValue(r("lcd"), TypeS.String_type)
+                lcd = BlankCheckValue(r("lcd"), TypeS.Str)
                 li.stringLT(lcd, m_art_x + 12.9, m_art_y + 7.45, 7, 1, 0.3)
                 li.stringLT("0120-01-9625", m_art_x + 11.90, m_art_y + 8.00, 8, 22 / 10, 4 / 10)
 

@@ -283,20 +283,20 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
                     For Each dr As DataRow In s_dt.Rows
                         ' Only entries whose prtno is "238" belong to this label. A missing column
                         ' throws, which ends the load with whatever entries were already added.
-                        If cmn.cmnModule.BlankCheckValue(dr("prtno"), cmn.cmnModule.TypeS.TypeIsString).ToString = "238" Then
+                        If cmn.cmnModule.BlankCheckValue(dr("prtno"), cmn.cmnModule.TypeS.Str).ToString = "238" Then
                             ' Index layout used by PrintPage: 0 prtno, 1 x, 2 y, 3 x1, 4 y1, 5
                             ' wid, 6 heig, 7 syurui, 8 moji, 9 mojisize.
                             Dim strArray(9) As String
-                            strArray(0) = cmn.cmnModule.BlankCheckValue(dr("prtno"), cmn.cmnModule.TypeS.TypeIsString).ToString
-                            strArray(1) = cmn.cmnModule.BlankCheckValue(dr("x"), cmn.cmnModule.TypeS.TypeIsString).ToString
-                            strArray(2) = cmn.cmnModule.BlankCheckValue(dr("y"), cmn.cmnModule.TypeS.TypeIsString).ToString
-                            strArray(3) = cmn.cmnModule.BlankCheckValue(dr("x1"), cmn.cmnModule.TypeS.TypeIsString).ToString
-                            strArray(4) = cmn.cmnModule.BlankCheckValue(dr("y1"), cmn.cmnModule.TypeS.TypeIsString).ToString
-                            strArray(5) = cmn.cmnModule.BlankCheckValue(dr("wid"), cmn.cmnModule.TypeS.TypeIsString).ToString
-                            strArray(6) = cmn.cmnModule.BlankCheckValue(dr("heig"), cmn.cmnModule.TypeS.TypeIsString).ToString
-                            strArray(7) = cmn.cmnModule.BlankCheckValue(dr("syurui"), cmn.cmnModule.TypeS.TypeIsString).ToString
-                            strArray(8) = cmn.cmnModule.BlankCheckValue(dr("moji"), cmn.cmnModule.TypeS.TypeIsString).ToString
-                            strArray(9) = cmn.cmnModule.BlankCheckValue(dr("mojisize"), cmn.cmnModule.TypeS.TypeIsString).ToString
+                            strArray(0) = cmn.cmnModule.BlankCheckValue(dr("prtno"), cmn.cmnModule.TypeS.Str).ToString
+                            strArray(1) = cmn.cmnModule.BlankCheckValue(dr("x"), cmn.cmnModule.TypeS.Str).ToString
+                            strArray(2) = cmn.cmnModule.BlankCheckValue(dr("y"), cmn.cmnModule.TypeS.Str).ToString
+                            strArray(3) = cmn.cmnModule.BlankCheckValue(dr("x1"), cmn.cmnModule.TypeS.Str).ToString
+                            strArray(4) = cmn.cmnModule.BlankCheckValue(dr("y1"), cmn.cmnModule.TypeS.Str).ToString
+                            strArray(5) = cmn.cmnModule.BlankCheckValue(dr("wid"), cmn.cmnModule.TypeS.Str).ToString
+                            strArray(6) = cmn.cmnModule.BlankCheckValue(dr("heig"), cmn.cmnModule.TypeS.Str).ToString
+                            strArray(7) = cmn.cmnModule.BlankCheckValue(dr("syurui"), cmn.cmnModule.TypeS.Str).ToString
+                            strArray(8) = cmn.cmnModule.BlankCheckValue(dr("moji"), cmn.cmnModule.TypeS.Str).ToString
+                            strArray(9) = cmn.cmnModule.BlankCheckValue(dr("mojisize"), cmn.cmnModule.TypeS.Str).ToString
                             fixprintdata.Add(strArray)
                         End If
                     Next
@@ -405,7 +405,7 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
             '-----------------------------------------------------------------
             '枠外側に印字 
             Dim str_denno As String
-            If cmn.cmnModule.BlankCheckValue(dr.Item("siwake_cd").ToString, cmn.cmnModule.TypeS.TypeIsString) = "" Then
+            If cmn.cmnModule.BlankCheckValue(dr.Item("siwake_cd").ToString, cmn.cmnModule.TypeS.Str) = "" Then
                 str_denno = ""
             Else
                 ' A non-blank siwake_cd must have at least 7 characters. Substring(1, 6) takes
@@ -442,32 +442,32 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
 
             ' Each left-half field is drawn at three positions: on the label top, 7.9 cm lower,
             ' and 9.9 cm across and 7.9 cm lower. Moving one field means moving its copies too.
-            l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_tel"), cmn.cmnModule.TypeS.TypeIsString), wk_x + 1.6, wk_y + 1.7, 11, 3.5, 0.5)
-            l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_tel"), cmn.cmnModule.TypeS.TypeIsString), wk_x + 1.6, (wk_y + 1.7) + 7.9, 10, 3.5, 0.5)
-            l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_tel"), cmn.cmnModule.TypeS.TypeIsString), (wk_x + 1.7) + 9.9, (wk_y + 1.73) + 7.9, 9, 3.5, 0.5)
+            l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_tel"), cmn.cmnModule.TypeS.Str), wk_x + 1.6, wk_y + 1.7, 11, 3.5, 0.5)
+            l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_tel"), cmn.cmnModule.TypeS.Str), wk_x + 1.6, (wk_y + 1.7) + 7.9, 10, 3.5, 0.5)
+            l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_tel"), cmn.cmnModule.TypeS.Str), (wk_x + 1.7) + 9.9, (wk_y + 1.73) + 7.9, 9, 3.5, 0.5)
             Dim wk_zip_todoke As String
-            If cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.TypeIsString) = "" Then
+            If cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                 wk_zip_todoke = ""
             Else
                 ' Mid tolerates short values, unlike Substring. '1234567' becomes 〒123-4567, and
                 ' '12' becomes 〒12- without an error.
-                wk_zip_todoke = "〒" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.TypeIsString), 1, 3) + "-" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.TypeIsString), 4)
+                wk_zip_todoke = "〒" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.Str), 1, 3) + "-" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.Str), 4)
             End If
             l_list.stringLT(wk_zip_todoke, wk_x + 5.2, wk_y + 1.7, 11, 2, 0.5)
             l_list.stringLT(wk_zip_todoke, wk_x + 5.7, (wk_y + 1.7) + 7.9, 10, 2, 0.5)
             l_list.stringLT(wk_zip_todoke, (wk_x + 5.4) + 9.05, (wk_y + 1.73) + 7.9, 9, 2, 0.5)
-            wk_zip_todoke = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_add1"), cmn.cmnModule.TypeS.TypeIsString) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_add2"), cmn.cmnModule.TypeS.TypeIsString)
+            wk_zip_todoke = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_add2"), cmn.cmnModule.TypeS.Str)
             l_list.stringLT(wk_zip_todoke, wk_x + 1.6, wk_y + 2.1, 12, 5, 1)
             l_list.stringLT(wk_zip_todoke, wk_x + 1.6, (wk_y + 2.1) + 7.9, 10, 7, 0.8)
             l_list.stringLT(wk_zip_todoke, (wk_x + 1.7) + 9.9, (wk_y + 2.05) + 7.9, 10, 4, 0.8)
-            wk_zip_todoke = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_name2"), cmn.cmnModule.TypeS.TypeIsString)
+            wk_zip_todoke = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_name2"), cmn.cmnModule.TypeS.Str)
             l_list.stringLT(wk_zip_todoke, wk_x + 1.6, wk_y + 3.1, 11, 5, 0.5)
             l_list.stringLT(wk_zip_todoke, wk_x + 1.6, (wk_y + 2.9) + 7.9, 10, 7, 0.4)
             l_list.stringLT(wk_zip_todoke, (wk_x + 1.7) + 9.9, (wk_y + 2.85) + 7.9, 10, 5.5, 0.4)
-            wk_zip_todoke = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_name"), cmn.cmnModule.TypeS.TypeIsString) + " "
+            wk_zip_todoke = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_name"), cmn.cmnModule.TypeS.Str) + " "
             ' Honorific codes: 001 gives 様, 002 gives 御中, 003 gives 先生, and anything else,
             ' including blank, gives 様.
-            Select Case cmn.cmnModule.BlankCheckValue(dr.Item("todoke_keisyo"), cmn.cmnModule.TypeS.TypeIsString)
+            Select Case cmn.cmnModule.BlankCheckValue(dr.Item("todoke_keisyo"), cmn.cmnModule.TypeS.Str)
                 Case "001"
                     wk_zip_todoke = wk_zip_todoke + "様"
                 Case "002"
@@ -490,34 +490,34 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
             If (dr.Item("irai_id").ToString = dr.Item("todoke_id").ToString) Then
                 Select Case dr.Item("irai_print_kbn").ToString
                     Case "1"
-                        l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.TypeIsString), wk_x + 1.9, wk_y + 4.1, 10, 2.2, 0.3)
-                        l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.TypeIsString), wk_x + 1.9, (wk_y + 4.2) + 7.4, 10, 2.2, 0.3)
-                        l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.TypeIsString), (wk_x + 1.95) + 10.0, (wk_y + 4.09) + 7.4, 10, 2.2, 0.3)
+                        l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.Str), wk_x + 1.9, wk_y + 4.1, 10, 2.2, 0.3)
+                        l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.Str), wk_x + 1.9, (wk_y + 4.2) + 7.4, 10, 2.2, 0.3)
+                        l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.Str), (wk_x + 1.95) + 10.0, (wk_y + 4.09) + 7.4, 10, 2.2, 0.3)
 
                         Dim wk_zip_irai As String
-                        If cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.TypeIsString) = "" Then
+                        If cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                             wk_zip_irai = ""
                         Else
-                            wk_zip_irai = "〒" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.TypeIsString), 1, 3) + "-" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.TypeIsString), 4)
+                            wk_zip_irai = "〒" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) + "-" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
                         End If
 
                         l_list.stringLT(wk_zip_irai, wk_x + 5.4, wk_y + 4.1, 10, 1.2, 0.3)
                         l_list.stringLT(wk_zip_irai, wk_x + 5.4, (wk_y + 4.2) + 7.4, 10, 1.2, 0.3)
                         l_list.stringLT(wk_zip_irai, (wk_x + 5.45) + 9.0, (wk_y + 4.09) + 7.4, 10, 1.2, 0.3)
 
-                        wk_zip_irai = cmn.cmnModule.BlankCheckValue(dr.Item("irai_add1"), cmn.cmnModule.TypeS.TypeIsString) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr.Item("irai_add2"), cmn.cmnModule.TypeS.TypeIsString)
+                        wk_zip_irai = cmn.cmnModule.BlankCheckValue(dr.Item("irai_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr.Item("irai_add2"), cmn.cmnModule.TypeS.Str)
                         l_list.stringLT(wk_zip_irai, wk_x + 1.9, wk_y + 4.4, 10, 4.5, 0.6)
                         l_list.stringLT(wk_zip_irai, wk_x + 1.9, (wk_y + 4.4) + 7.45, 10, 7, 0.6)
                         l_list.stringLT(wk_zip_irai, (wk_x + 1.95) + 10.0, (wk_y + 4.39) + 7.4, 10, 4.8, 0.5)
 
-                        wk_zip_irai = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name2"), cmn.cmnModule.TypeS.TypeIsString)
+                        wk_zip_irai = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name2"), cmn.cmnModule.TypeS.Str)
                         l_list.stringLT(wk_zip_irai, wk_x + 1.9, wk_y + 5, 10, 4.5, 0.3)
                         l_list.stringLT(wk_zip_irai, wk_x + 1.9, (wk_y + 5) + 7.4, 10, 7, 0.3)
                         l_list.stringLT(wk_zip_irai, (wk_x + 1.95) + 10.0, (wk_y + 5) + 7.3, 10, 4.8, 0.3)
 
-                        wk_zip_irai = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name"), cmn.cmnModule.TypeS.TypeIsString) + " "
+                        wk_zip_irai = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name"), cmn.cmnModule.TypeS.Str) + " "
 
-                        Select Case cmn.cmnModule.BlankCheckValue(dr.Item("irai_keisyo"), cmn.cmnModule.TypeS.TypeIsString)
+                        Select Case cmn.cmnModule.BlankCheckValue(dr.Item("irai_keisyo"), cmn.cmnModule.TypeS.Str)
                             Case "001"
                                 wk_zip_irai = wk_zip_irai + "様"
                             Case "002"
@@ -534,64 +534,64 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
                     ' In the company form the representative name gets no honorific.
                     Case "2"
 
-                        l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("company_tel"), cmn.cmnModule.TypeS.TypeIsString), wk_x + 1.9, wk_y + 4.1, 10, 2.2, 0.3)
-                        l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("company_tel"), cmn.cmnModule.TypeS.TypeIsString), wk_x + 1.9, (wk_y + 4.2) + 7.4, 10, 2.2, 0.3)
-                        l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("company_tel"), cmn.cmnModule.TypeS.TypeIsString), (wk_x + 1.95) + 10.0, (wk_y + 4.09) + 7.4, 10, 2.2, 0.3)
+                        l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("company_tel"), cmn.cmnModule.TypeS.Str), wk_x + 1.9, wk_y + 4.1, 10, 2.2, 0.3)
+                        l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("company_tel"), cmn.cmnModule.TypeS.Str), wk_x + 1.9, (wk_y + 4.2) + 7.4, 10, 2.2, 0.3)
+                        l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("company_tel"), cmn.cmnModule.TypeS.Str), (wk_x + 1.95) + 10.0, (wk_y + 4.09) + 7.4, 10, 2.2, 0.3)
 
                         Dim wk_zip_irai As String
-                        If cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.TypeIsString) = "" Then
+                        If cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                             wk_zip_irai = ""
                         Else
-                            wk_zip_irai = "〒" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.TypeIsString), 1, 3) + "-" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.TypeIsString), 4)
+                            wk_zip_irai = "〒" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.Str), 1, 3) + "-" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.Str), 4)
                         End If
                         l_list.stringLT(wk_zip_irai, wk_x + 5.4, wk_y + 4.1, 10, 1.2, 0.3)
                         l_list.stringLT(wk_zip_irai, wk_x + 5.4, (wk_y + 4.2) + 7.4, 10, 1.2, 0.3)
                         l_list.stringLT(wk_zip_irai, (wk_x + 5.45) + 9.0, (wk_y + 4.09) + 7.4, 10, 1.2, 0.3)
 
-                        wk_zip_irai = cmn.cmnModule.BlankCheckValue(dr.Item("company_add1"), cmn.cmnModule.TypeS.TypeIsString) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr.Item("company_add2"), cmn.cmnModule.TypeS.TypeIsString)
+                        wk_zip_irai = cmn.cmnModule.BlankCheckValue(dr.Item("company_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr.Item("company_add2"), cmn.cmnModule.TypeS.Str)
                         l_list.stringLT(wk_zip_irai, wk_x + 1.9, wk_y + 4.4, 10, 4.5, 0.6)
                         l_list.stringLT(wk_zip_irai, wk_x + 1.9, (wk_y + 4.4) + 7.45, 10, 7, 0.6)
                         l_list.stringLT(wk_zip_irai, (wk_x + 1.95) + 10.0, (wk_y + 4.39) + 7.4, 10, 4.8, 0.5)
 
-                        wk_zip_irai = cmn.cmnModule.BlankCheckValue(dr.Item("company_name"), cmn.cmnModule.TypeS.TypeIsString)
+                        wk_zip_irai = cmn.cmnModule.BlankCheckValue(dr.Item("company_name"), cmn.cmnModule.TypeS.Str)
                         l_list.stringLT(wk_zip_irai, wk_x + 1.9, wk_y + 5, 10, 4.5, 0.3)
                         l_list.stringLT(wk_zip_irai, wk_x + 1.9, (wk_y + 5) + 7.4, 10, 7, 0.3)
                         l_list.stringLT(wk_zip_irai, (wk_x + 1.95) + 10.0, (wk_y + 5) + 7.3, 10, 4.8, 0.3)
 
-                        wk_zip_irai = cmn.cmnModule.BlankCheckValue(dr.Item("daihyo_name"), cmn.cmnModule.TypeS.TypeIsString) + " "
+                        wk_zip_irai = cmn.cmnModule.BlankCheckValue(dr.Item("daihyo_name"), cmn.cmnModule.TypeS.Str) + " "
                         l_list.stringLT(wk_zip_irai, wk_x + 1.9, wk_y + 5.3, 10, 5, 0.3)
                         l_list.stringLT(wk_zip_irai, wk_x + 1.9, (wk_y + 5.3) + 7.4, 10, 7, 0.3)
                         l_list.stringLT(wk_zip_irai, (wk_x + 1.95) + 10.0, (wk_y + 5.24) + 7.3, 10, 5, 0.3)
 
                 End Select
             Else
-                l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.TypeIsString), wk_x + 1.9, wk_y + 4.1, 10, 2.2, 0.3)
-                l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.TypeIsString), wk_x + 1.9, (wk_y + 4.2) + 7.4, 10, 2.2, 0.3)
-                l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.TypeIsString), (wk_x + 1.95) + 10.0, (wk_y + 4.09) + 7.4, 10, 2.2, 0.3)
+                l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.Str), wk_x + 1.9, wk_y + 4.1, 10, 2.2, 0.3)
+                l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.Str), wk_x + 1.9, (wk_y + 4.2) + 7.4, 10, 2.2, 0.3)
+                l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.Str), (wk_x + 1.95) + 10.0, (wk_y + 4.09) + 7.4, 10, 2.2, 0.3)
 
                 Dim wk_zip_irai As String
-                If cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.TypeIsString) = "" Then
+                If cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                     wk_zip_irai = ""
                 Else
-                    wk_zip_irai = "〒" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.TypeIsString), 1, 3) + "-" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.TypeIsString), 4)
+                    wk_zip_irai = "〒" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) + "-" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
                 End If
 
                 l_list.stringLT(wk_zip_irai, wk_x + 5.4, wk_y + 4.1, 10, 1.2, 0.3)
                 l_list.stringLT(wk_zip_irai, wk_x + 5.4, (wk_y + 4.2) + 7.4, 10, 1.2, 0.3)
                 l_list.stringLT(wk_zip_irai, (wk_x + 5.45) + 9.0, (wk_y + 4.09) + 7.4, 10, 1.2, 0.3)
 
-                wk_zip_irai = cmn.cmnModule.BlankCheckValue(dr.Item("irai_add1"), cmn.cmnModule.TypeS.TypeIsString) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr.Item("irai_add2"), cmn.cmnModule.TypeS.TypeIsString)
+                wk_zip_irai = cmn.cmnModule.BlankCheckValue(dr.Item("irai_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr.Item("irai_add2"), cmn.cmnModule.TypeS.Str)
                 l_list.stringLT(wk_zip_irai, wk_x + 1.9, wk_y + 4.4, 10, 4.5, 0.6)
                 l_list.stringLT(wk_zip_irai, wk_x + 1.9, (wk_y + 4.4) + 7.45, 10, 7, 0.6)
                 l_list.stringLT(wk_zip_irai, (wk_x + 1.95) + 10.0, (wk_y + 4.39) + 7.4, 10, 4.8, 0.5)
 
-                wk_zip_irai = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name2"), cmn.cmnModule.TypeS.TypeIsString)
+                wk_zip_irai = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name2"), cmn.cmnModule.TypeS.Str)
                 l_list.stringLT(wk_zip_irai, wk_x + 1.9, wk_y + 5, 10, 4.5, 0.3)
                 l_list.stringLT(wk_zip_irai, wk_x + 1.9, (wk_y + 5) + 7.4, 10, 7, 0.3)
                 l_list.stringLT(wk_zip_irai, (wk_x + 1.95) + 10.0, (wk_y + 5) + 7.3, 10, 4.8, 0.3)
 
-                wk_zip_irai = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name"), cmn.cmnModule.TypeS.TypeIsString) + " "
-                Select Case cmn.cmnModule.BlankCheckValue(dr.Item("irai_keisyo"), cmn.cmnModule.TypeS.TypeIsString)
+                wk_zip_irai = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name"), cmn.cmnModule.TypeS.Str) + " "
+                Select Case cmn.cmnModule.BlankCheckValue(dr.Item("irai_keisyo"), cmn.cmnModule.TypeS.Str)
                     Case "001"
                         wk_zip_irai = wk_zip_irai + "様"
                     Case "002"
@@ -612,7 +612,7 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
             If dr.Item("print_flg1").ToString = "1" Then
                 ' A quantity of 0 or blank prints the name alone; otherwise " × n" is appended,
                 ' e.g. name × 3.
-                wk_zip_todoke = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name1"), cmn.cmnModule.TypeS.TypeIsString) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su1"), cmn.cmnModule.TypeS.TypeIsNumeric) = 0, "", " × " + cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su1"), cmn.cmnModule.TypeS.TypeIsNumeric).ToString), cmn.cmnModule.TypeS.TypeIsString)
+                wk_zip_todoke = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name1"), cmn.cmnModule.TypeS.Str) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su1"), cmn.cmnModule.TypeS.Num) = 0, "", " × " + cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su1"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
                 l_list.stringLT(wk_zip_todoke, wk_x + 1.9, wk_y + 5.7, 10, 4, 0.45)
 
 
@@ -622,7 +622,7 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
 
             wk_zip_todoke = ""
             If dr.Item("print_flg2").ToString = "1" Then
-                wk_zip_todoke = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name2"), cmn.cmnModule.TypeS.TypeIsString) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su2"), cmn.cmnModule.TypeS.TypeIsNumeric) = 0, "", " × " + cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su2"), cmn.cmnModule.TypeS.TypeIsNumeric).ToString), cmn.cmnModule.TypeS.TypeIsString)
+                wk_zip_todoke = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name2"), cmn.cmnModule.TypeS.Str) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su2"), cmn.cmnModule.TypeS.Num) = 0, "", " × " + cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su2"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
                 l_list.stringLT(wk_zip_todoke, wk_x + 1.9, wk_y + 6.1, 10, 4, 0.45)
 
                 l_list.stringLT(wk_zip_todoke, wk_x + 1.9, (wk_y + 5.8) + 7.4, 8, 7, 0.2)
@@ -631,7 +631,7 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
 
             wk_zip_todoke = ""
             If dr.Item("print_flg3").ToString = "1" Then
-                wk_zip_todoke = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name3"), cmn.cmnModule.TypeS.TypeIsString) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su3"), cmn.cmnModule.TypeS.TypeIsNumeric) = 0, "", " × " + cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su3"), cmn.cmnModule.TypeS.TypeIsNumeric).ToString), cmn.cmnModule.TypeS.TypeIsString)
+                wk_zip_todoke = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name3"), cmn.cmnModule.TypeS.Str) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su3"), cmn.cmnModule.TypeS.Num) = 0, "", " × " + cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su3"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
                 l_list.stringLT(wk_zip_todoke, wk_x + 1.9, wk_y + 6.5, 10, 4, 0.45)
 
                 l_list.stringLT(wk_zip_todoke, wk_x + 1.9, (wk_y + 6) + 7.4, 8, 7, 0.2)
@@ -640,20 +640,20 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
 
             wk_zip_todoke = ""
             If dr.Item("tekiyo_print_kbn").ToString = "1" Then
-                wk_zip_todoke = cmn.cmnModule.BlankCheckValue(dr.Item("tekiyo"), cmn.cmnModule.TypeS.TypeIsString)
+                wk_zip_todoke = cmn.cmnModule.BlankCheckValue(dr.Item("tekiyo"), cmn.cmnModule.TypeS.Str)
                 l_list.stringLT(wk_zip_todoke, wk_x + 1.9, wk_y + 6.93, 10, 2.6, 0.6)
             End If
 
             '熨斗
             wk_zip_todoke = ""
             If dr.Item("nosi_print_kbn").ToString = "1" Then
-                wk_zip_todoke = cmn.cmnModule.BlankCheckValue(dr.Item("nosi"), cmn.cmnModule.TypeS.TypeIsString)
+                wk_zip_todoke = cmn.cmnModule.BlankCheckValue(dr.Item("nosi"), cmn.cmnModule.TypeS.Str)
                 l_list.stringLT(wk_zip_todoke, wk_x + 1.9, wk_y + 7.53, 10, 2.6, 0.3)
             End If
 
             ' A non-blank toiawase must have 12 characters, because it is split 4-4-4; e.g.
             ' '111111111111' prints as 1111-1111-1111. A shorter value makes Substring throw.
-            Dim str_toiawase As String = cmn.cmnModule.BlankCheckValue(dr.Item("toiawase"), cmn.cmnModule.TypeS.TypeIsString)
+            Dim str_toiawase As String = cmn.cmnModule.BlankCheckValue(dr.Item("toiawase"), cmn.cmnModule.TypeS.Str)
             If str_toiawase <> "" Then
                 l_list.stringLT(str_toiawase.Substring(0, 4) + "-" + str_toiawase.Substring(4, 4) + "-" + str_toiawase.Substring(8, 4), (wk_x + 8.45), wk_y + 1.25, 10, 2.3, 0.5)
                 l_list.stringLT(str_toiawase.Substring(0, 4) + "-" + str_toiawase.Substring(4, 4) + "-" + str_toiawase.Substring(8, 4), (wk_x + 8.45), (wk_y + 1.25) + 7.9, 10, 2.3, 0.5)
@@ -677,14 +677,14 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
             If dr.Item("ukedt_print_kbn").ToString = "1" Then
                 ' The year is padded to four characters so Substring(2, 2) stays in range; a
                 ' four-digit year keeps its last two digits and a blank year prints as spaces.
-                l_list.stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_yy"), cmn.cmnModule.TypeS.TypeIsString).ToString.PadLeft(4, " "c).Substring(2, 2), wk_x + 9.1, wk_y + 1.63, 8, 0.4, 0.3)
+                l_list.stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_yy"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), wk_x + 9.1, wk_y + 1.63, 8, 0.4, 0.3)
                 ' Month and day are right-aligned in two characters, e.g. 5 prints as " 5".
-                l_list.stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_mm"), cmn.cmnModule.TypeS.TypeIsString).ToString.PadLeft(2, " "c), wk_x + 9.81, wk_y + 1.63, 8, 0.4, 0.3)
-                l_list.stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_dd"), cmn.cmnModule.TypeS.TypeIsString).ToString.PadLeft(2, " "c), wk_x + 10.4, wk_y + 1.63, 8, 0.4, 0.3)
+                l_list.stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_mm"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(2, " "c), wk_x + 9.81, wk_y + 1.63, 8, 0.4, 0.3)
+                l_list.stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_dd"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(2, " "c), wk_x + 10.4, wk_y + 1.63, 8, 0.4, 0.3)
 
-                l_list.stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_yy"), cmn.cmnModule.TypeS.TypeIsString).ToString.PadLeft(4, " "c).Substring(2, 2), wk_x + 9.1, (wk_y + 1.65) + 7.9, 8, 0.4, 0.3)
-                l_list.stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_mm"), cmn.cmnModule.TypeS.TypeIsString).ToString.PadLeft(2, " "c), wk_x + 9.81, wk_y + 1.65 + 7.9, 8, 0.4, 0.3)
-                l_list.stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_dd"), cmn.cmnModule.TypeS.TypeIsString).ToString.PadLeft(2, " "c), wk_x + 10.4, wk_y + 1.65 + 7.9, 8, 0.4, 0.3)
+                l_list.stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_yy"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), wk_x + 9.1, (wk_y + 1.65) + 7.9, 8, 0.4, 0.3)
+                l_list.stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_mm"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(2, " "c), wk_x + 9.81, wk_y + 1.65 + 7.9, 8, 0.4, 0.3)
+                l_list.stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_dd"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(2, " "c), wk_x + 10.4, wk_y + 1.65 + 7.9, 8, 0.4, 0.3)
             End If
 
             ' Comparing a string with Nothing in Visual Basic treats Nothing as empty, so a null
@@ -778,7 +778,7 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
             End If
 
             strData = ""
-            strData = cmn.cmnModule.BlankCheckValue(dr.Item("lcd"), cmn.cmnModule.TypeS.TypeIsString)
+            strData = cmn.cmnModule.BlankCheckValue(dr.Item("lcd"), cmn.cmnModule.TypeS.Str)
             l_list.stringLT(strData, wk_x + 2.7, wk_y + 8.12, 7, 1, 0.3)
             l_list.stringLT(strData, wk_x + 9.9, (wk_y + 8.4) + 5.2, 7, 1, 0.3)
 
@@ -792,26 +792,26 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
 
             ' From here on the right half of the label is filled, each field once, using the same
             ' rules as the left half.
-            l_list.stringLC("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_tel"), cmn.cmnModule.TypeS.TypeIsString), wk_x + 11.6, (wk_y + 0.65), 12, 6.5, 0.5)
+            l_list.stringLC("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_tel"), cmn.cmnModule.TypeS.Str), wk_x + 11.6, (wk_y + 0.65), 12, 6.5, 0.5)
             strData = ""
-            If cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.TypeIsString) = "" Then
+            If cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                 strData = ""
             Else
-                strData = "〒" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.TypeIsString), 1, 3) + "-" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.TypeIsString), 4)
+                strData = "〒" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.Str), 1, 3) + "-" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.Str), 4)
             End If
             l_list.stringLC(strData, wk_x + 11.6, wk_y + 1.05, 12, 6.5, 0.5)
 
             strData = ""
-            strData = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_add1"), cmn.cmnModule.TypeS.TypeIsString) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_add2"), cmn.cmnModule.TypeS.TypeIsString)
+            strData = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr.Item("todoke_add2"), cmn.cmnModule.TypeS.Str)
             l_list.stringLT(strData, wk_x + 11.6, wk_y + 1.45, 12, 6.5, 1.6)
 
             strData = ""
-            strData = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_name2"), cmn.cmnModule.TypeS.TypeIsString)
+            strData = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_name2"), cmn.cmnModule.TypeS.Str)
             l_list.stringLT(strData, wk_x + 11.6, wk_y + 2.95, 11, 6.5, 0.5)
 
             strData = ""
-            strData = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_name"), cmn.cmnModule.TypeS.TypeIsString) + " "
-            Select Case cmn.cmnModule.BlankCheckValue(dr.Item("todoke_keisyo"), cmn.cmnModule.TypeS.TypeIsString)
+            strData = cmn.cmnModule.BlankCheckValue(dr.Item("todoke_name"), cmn.cmnModule.TypeS.Str) + " "
+            Select Case cmn.cmnModule.BlankCheckValue(dr.Item("todoke_keisyo"), cmn.cmnModule.TypeS.Str)
                 Case "001"
                     strData = strData + "様"
                 Case "002"
@@ -830,26 +830,26 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
             If (dr.Item("irai_id").ToString = dr.Item("todoke_id").ToString) Then
                 Select Case dr.Item("irai_print_kbn").ToString
                     Case "1"
-                        l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.TypeIsString), wk_x + 12.07, wk_y + 3.93, 11, 2.2, 0.5)
+                        l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.Str), wk_x + 12.07, wk_y + 3.93, 11, 2.2, 0.5)
 
-                        If cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.TypeIsString) = "" Then
+                        If cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                             strData = ""
                         Else
-                            strData = "〒" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.TypeIsString), 1, 3) + "-" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.TypeIsString), 4)
+                            strData = "〒" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) + "-" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
                         End If
                         l_list.stringLT(strData, wk_x + 15.77, wk_y + 3.93, 11, 1.2, 0.5)
 
                         strData = ""
-                        strData = cmn.cmnModule.BlankCheckValue(dr.Item("irai_add1"), cmn.cmnModule.TypeS.TypeIsString) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr.Item("irai_add2"), cmn.cmnModule.TypeS.TypeIsString)
+                        strData = cmn.cmnModule.BlankCheckValue(dr.Item("irai_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr.Item("irai_add2"), cmn.cmnModule.TypeS.Str)
                         l_list.stringLT(strData, wk_x + 12.07, wk_y + 4.23, 11, 6, 0.7)
 
                         strData = ""
-                        strData = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name2"), cmn.cmnModule.TypeS.TypeIsString)
+                        strData = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name2"), cmn.cmnModule.TypeS.Str)
                         l_list.stringLT(strData, wk_x + 12.07, wk_y + 4.93, 11, 6, 0.4)
 
                         strData = ""
-                        strData = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name"), cmn.cmnModule.TypeS.TypeIsString) + " "
-                        Select Case cmn.cmnModule.BlankCheckValue(dr.Item("irai_keisyo"), cmn.cmnModule.TypeS.TypeIsString)
+                        strData = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name"), cmn.cmnModule.TypeS.Str) + " "
+                        Select Case cmn.cmnModule.BlankCheckValue(dr.Item("irai_keisyo"), cmn.cmnModule.TypeS.Str)
                             Case "001"
                                 strData = strData + "様"
                             Case "002"
@@ -862,47 +862,47 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
                         l_list.stringLT(strData, wk_x + 12.07, wk_y + 5.33, 11, 6, 0.4)
 
                     Case "2"
-                        l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("company_tel"), cmn.cmnModule.TypeS.TypeIsString), wk_x + 12.05, wk_y + 3.93, 11, 2.2, 0.5)
+                        l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("company_tel"), cmn.cmnModule.TypeS.Str), wk_x + 12.05, wk_y + 3.93, 11, 2.2, 0.5)
 
-                        If cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.TypeIsString) = "" Then
+                        If cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                             strData = ""
                         Else
-                            strData = "〒" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.TypeIsString), 1, 3) + "-" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.TypeIsString), 4)
+                            strData = "〒" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.Str), 1, 3) + "-" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("company_zip"), cmn.cmnModule.TypeS.Str), 4)
                         End If
                         l_list.stringLT(strData, wk_x + 15.77, wk_y + 3.93, 11, 1.2, 0.5)
 
                         strData = ""
-                        strData = cmn.cmnModule.BlankCheckValue(dr.Item("company_add1"), cmn.cmnModule.TypeS.TypeIsString) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr.Item("company_add2"), cmn.cmnModule.TypeS.TypeIsString)
+                        strData = cmn.cmnModule.BlankCheckValue(dr.Item("company_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr.Item("company_add2"), cmn.cmnModule.TypeS.Str)
                         l_list.stringLT(strData, wk_x + 12.07, wk_y + 4.23, 11, 6, 0.7)
 
                         strData = ""
-                        strData = cmn.cmnModule.BlankCheckValue(dr.Item("company_name"), cmn.cmnModule.TypeS.TypeIsString)
+                        strData = cmn.cmnModule.BlankCheckValue(dr.Item("company_name"), cmn.cmnModule.TypeS.Str)
                         l_list.stringLT(strData, wk_x + 12.07, wk_y + 4.93, 11, 6, 0.4)
 
-                        strData = cmn.cmnModule.BlankCheckValue(dr.Item("daihyo_name"), cmn.cmnModule.TypeS.TypeIsString) + " "
+                        strData = cmn.cmnModule.BlankCheckValue(dr.Item("daihyo_name"), cmn.cmnModule.TypeS.Str) + " "
                         l_list.stringLT(strData, wk_x + 12.07, wk_y + 5.33, 11, 6, 0.4)
                 End Select
             Else
-                l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.TypeIsString), wk_x + 12.07, wk_y + 3.93, 11, 2.2, 0.5)
+                l_list.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.Str), wk_x + 12.07, wk_y + 3.93, 11, 2.2, 0.5)
 
-                If cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.TypeIsString) = "" Then
+                If cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                     strData = ""
                 Else
-                    strData = "〒" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.TypeIsString), 1, 3) + "-" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.TypeIsString), 4)
+                    strData = "〒" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) + "-" + Mid(cmn.cmnModule.BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
                 End If
                 l_list.stringLT(strData, wk_x + 15.77, wk_y + 3.93, 11, 1.2, 0.5)
 
                 strData = ""
-                strData = cmn.cmnModule.BlankCheckValue(dr.Item("irai_add1"), cmn.cmnModule.TypeS.TypeIsString) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr.Item("irai_add2"), cmn.cmnModule.TypeS.TypeIsString)
+                strData = cmn.cmnModule.BlankCheckValue(dr.Item("irai_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr.Item("irai_add2"), cmn.cmnModule.TypeS.Str)
                 l_list.stringLT(strData, wk_x + 12.07, wk_y + 4.23, 11, 6, 0.7)
 
                 strData = ""
-                strData = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name2"), cmn.cmnModule.TypeS.TypeIsString)
+                strData = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name2"), cmn.cmnModule.TypeS.Str)
                 l_list.stringLT(strData, wk_x + 12.07, wk_y + 4.93, 11, 6, 0.4)
 
                 strData = ""
-                strData = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name"), cmn.cmnModule.TypeS.TypeIsString) + " "
-                Select Case cmn.cmnModule.BlankCheckValue(dr.Item("irai_keisyo"), cmn.cmnModule.TypeS.TypeIsString)
+                strData = cmn.cmnModule.BlankCheckValue(dr.Item("irai_name"), cmn.cmnModule.TypeS.Str) + " "
+                Select Case cmn.cmnModule.BlankCheckValue(dr.Item("irai_keisyo"), cmn.cmnModule.TypeS.Str)
                     Case "001"
                         strData = strData + "様"
                     Case "002"
@@ -917,28 +917,28 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
 
             strData = ""
             If dr.Item("print_flg1").ToString = "1" Then
-                strData = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name1"), cmn.cmnModule.TypeS.TypeIsString) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su1"), cmn.cmnModule.TypeS.TypeIsNumeric) = 0, "", " × " + cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su1"), cmn.cmnModule.TypeS.TypeIsNumeric).ToString), cmn.cmnModule.TypeS.TypeIsString)
+                strData = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name1"), cmn.cmnModule.TypeS.Str) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su1"), cmn.cmnModule.TypeS.Num) = 0, "", " × " + cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su1"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
                 l_list.stringLT(strData, wk_x + 12.07, wk_y + 5.7, 8, 5.6, 0.25)
             End If
 
             strData = ""
             If dr.Item("print_flg2").ToString = "1" Then
-                strData = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name2"), cmn.cmnModule.TypeS.TypeIsString) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su2"), cmn.cmnModule.TypeS.TypeIsNumeric) = 0, "", " × " + cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su2"), cmn.cmnModule.TypeS.TypeIsNumeric).ToString), cmn.cmnModule.TypeS.TypeIsString)
+                strData = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name2"), cmn.cmnModule.TypeS.Str) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su2"), cmn.cmnModule.TypeS.Num) = 0, "", " × " + cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su2"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
                 l_list.stringLT(strData, wk_x + 12.07, wk_y + 5.94, 8, 5.6, 0.25)
             End If
             strData = ""
             If dr.Item("print_flg3").ToString = "1" Then
-                strData = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name3"), cmn.cmnModule.TypeS.TypeIsString) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su3"), cmn.cmnModule.TypeS.TypeIsNumeric) = 0, "", " × " + cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su3"), cmn.cmnModule.TypeS.TypeIsNumeric).ToString), cmn.cmnModule.TypeS.TypeIsString)
+                strData = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr.Item("syohin_name3"), cmn.cmnModule.TypeS.Str) & IIf(cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su3"), cmn.cmnModule.TypeS.Num) = 0, "", " × " + cmn.cmnModule.BlankCheckValue(dr.Item("Syohin_su3"), cmn.cmnModule.TypeS.Num).ToString), cmn.cmnModule.TypeS.Str)
                 l_list.stringLT(strData, wk_x + 12.07, wk_y + 6.19, 8, 5.6, 0.25)
             End If
             strData = ""
             If dr.Item("tekiyo_print_kbn").ToString = "1" Then
-                strData = cmn.cmnModule.BlankCheckValue(dr.Item("tekiyo"), cmn.cmnModule.TypeS.TypeIsString)
+                strData = cmn.cmnModule.BlankCheckValue(dr.Item("tekiyo"), cmn.cmnModule.TypeS.Str)
                 l_list.stringLT(strData, wk_x + 12.07, wk_y + 6.45, 8, 5.6, 0.3)
             End If
             strData = ""
             If dr.Item("nosi_print_kbn").ToString = "1" Then
-                strData = cmn.cmnModule.BlankCheckValue(dr.Item("nosi"), cmn.cmnModule.TypeS.TypeIsString)
+                strData = cmn.cmnModule.BlankCheckValue(dr.Item("nosi"), cmn.cmnModule.TypeS.Str)
                 l_list.stringLT(strData, wk_x + 12.07, wk_y + 6.75, 8, 5.6, 0.3)
             End If
 
@@ -963,9 +963,9 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
             End If
 
             If dr.Item("ukedt_print_kbn").ToString = "1" Then
-                l_list.stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_yy"), cmn.cmnModule.TypeS.TypeIsString).ToString.PadLeft(4, " "c).Substring(2, 2), wk_x + 18.2, wk_y + 0.5, 8, 0.4, 0.3)
-                l_list.stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_mm"), cmn.cmnModule.TypeS.TypeIsString).ToString.PadLeft(2, " "c), wk_x + 18.9, wk_y + 0.5, 8, 0.4, 0.3)
-                l_list.stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_dd"), cmn.cmnModule.TypeS.TypeIsString).ToString.PadLeft(2, " "c), wk_x + 19.5, wk_y + 0.5, 8, 0.4, 0.3)
+                l_list.stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_yy"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), wk_x + 18.2, wk_y + 0.5, 8, 0.4, 0.3)
+                l_list.stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_mm"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(2, " "c), wk_x + 18.9, wk_y + 0.5, 8, 0.4, 0.3)
+                l_list.stringLT(cmn.cmnModule.BlankCheckValue(dr.Item("ukedt_dd"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(2, " "c), wk_x + 19.5, wk_y + 0.5, 8, 0.4, 0.3)
             End If
 
             If dr.Item("haitatu_print_kbn").ToString = "1" AndAlso dr.Item("kibo_dt").ToString <> Nothing Then
@@ -1023,7 +1023,7 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
                 l_list.stringLT(dr.Item("hakosize"), wk_x + 18.9, (wk_y + 4.5), 12, 1, 0.8)
             End If
             strData = ""
-            strData = cmn.cmnModule.BlankCheckValue(dr.Item("lcd"), cmn.cmnModule.TypeS.TypeIsString)
+            strData = cmn.cmnModule.BlankCheckValue(dr.Item("lcd"), cmn.cmnModule.TypeS.Str)
             l_list.stringLT(strData, wk_x + 12.9, wk_y + 7.45, 7, 1, 0.3)
 
             l_list.stringLT("0120-01-9625", (wk_x + 11.9), (wk_y + 8), 8, 2.2, 0.4)

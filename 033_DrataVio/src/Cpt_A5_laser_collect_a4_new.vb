@@ -294,18 +294,18 @@ Public Class Cpt_A5_laser_collect_a4_new
                     For Each dr As DataRow In zds.Tables(0).Rows
                         ' Only entries with prtno 238 are used. A missing column raises an error
                         ' that ends the load.
-                        If BlankCheckValue(dr("prtno"), TypeS.asString).ToString = "238" Then
+                        If BlankCheckValue(dr("prtno"), TypeS.Str).ToString = "238" Then
                             Dim sdata(9) As String
-                            sdata(0) = BlankCheckValue(dr("prtno"), TypeS.asString).ToString
-                            sdata(1) = BlankCheckValue(dr("x"), TypeS.asString).ToString
-                            sdata(2) = BlankCheckValue(dr("y"), TypeS.asString).ToString
-                            sdata(3) = BlankCheckValue(dr("x1"), TypeS.asString).ToString
-                            sdata(4) = BlankCheckValue(dr("y1"), TypeS.asString).ToString
-                            sdata(5) = BlankCheckValue(dr("wid"), TypeS.asString).ToString
-                            sdata(6) = BlankCheckValue(dr("heig"), TypeS.asString).ToString
-                            sdata(7) = BlankCheckValue(dr("syurui"), TypeS.asString).ToString
-                            sdata(8) = BlankCheckValue(dr("moji"), TypeS.asString).ToString
-                            sdata(9) = BlankCheckValue(dr("mojisize"), TypeS.asString).ToString
+                            sdata(0) = BlankCheckValue(dr("prtno"), TypeS.Str).ToString
+                            sdata(1) = BlankCheckValue(dr("x"), TypeS.Str).ToString
+                            sdata(2) = BlankCheckValue(dr("y"), TypeS.Str).ToString
+                            sdata(3) = BlankCheckValue(dr("x1"), TypeS.Str).ToString
+                            sdata(4) = BlankCheckValue(dr("y1"), TypeS.Str).ToString
+                            sdata(5) = BlankCheckValue(dr("wid"), TypeS.Str).ToString
+                            sdata(6) = BlankCheckValue(dr("heig"), TypeS.Str).ToString
+                            sdata(7) = BlankCheckValue(dr("syurui"), TypeS.Str).ToString
+                            sdata(8) = BlankCheckValue(dr("moji"), TypeS.Str).ToString
+                            sdata(9) = BlankCheckValue(dr("mojisize"), TypeS.Str).ToString
                             fixprintdata.Add(sdata)
                         End If
                     Next
@@ -418,7 +418,7 @@ Public Class Cpt_A5_laser_collect_a4_new
 
                 ' siwake_cd needs at least 7 characters, since characters 2 to 7 are used. For
                 ' example, '9993999' gives '993999'.
-                If BlankCheckValue(dr("siwake_cd").ToString, TypeS.asString) = "" Then
+                If BlankCheckValue(dr("siwake_cd").ToString, TypeS.Str) = "" Then
                     sTmp = ""
                 Else
                     sTmp = dr("siwake_cd").ToString.Substring(1, 6)
@@ -468,32 +468,32 @@ Public Class Cpt_A5_laser_collect_a4_new
                 Dim telno = ""
                 ' Each field is drawn three times: on the main part, 7.9 units down, and 7.9 down
                 ' and further to the right.
-                ClsList.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.asString), x_cls + 1.6, y_cls + 1.7, 11, 3.5, 0.5)
-                ClsList.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.asString), x_cls + 1.6, y_cls + 1.7 + 7.9, 10, 3.5, 0.5)
-                ClsList.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.asString), x_cls + 1.6 + 9.8, y_cls + 1.77 + 7.9, 9, 3.5, 0.5)
-                If BlankCheckValue(dr("todoke_zip"), TypeS.asString) = "" Then
+                ClsList.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str), x_cls + 1.6, y_cls + 1.7, 11, 3.5, 0.5)
+                ClsList.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str), x_cls + 1.6, y_cls + 1.7 + 7.9, 10, 3.5, 0.5)
+                ClsList.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str), x_cls + 1.6 + 9.8, y_cls + 1.77 + 7.9, 9, 3.5, 0.5)
+                If BlankCheckValue(dr("todoke_zip"), TypeS.Str) = "" Then
                     telno = ""
                 Else
                     ' The first three characters, a hyphen, then the rest, so "1234567" becomes
                     ' "〒123-4567". Mid does not throw on shorter values, so "12" becomes "〒12-".
-                    telno = "〒" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.asString), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.asString), 4)
+                    telno = "〒" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 4)
                 End If
                 ClsList.stringLT(telno, x_cls + 5.2, y_cls + 1.7, 11, 2, 0.5)
                 ClsList.stringLT(telno, x_cls + 5.7, y_cls + 1.7 + 7.9, 10, 2, 0.5)
                 ClsList.stringLT(telno, x_cls + 5.2 + 9.1, y_cls + 1.77 + 7.9, 9, 2, 0.5)
 
-                telno = BlankCheckValue(dr("todoke_add1"), TypeS.asString) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.asString)
+                telno = BlankCheckValue(dr("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.Str)
                 ClsList.stringLT(telno, x_cls + 1.6, y_cls + 2.1, 11, 5, 1)
                 ClsList.stringLT(telno, x_cls + 1.6, y_cls + 2.1 + 7.9, 10, 7, 0.8)
                 ClsList.stringLT(telno, x_cls + 1.6 + 9.8, y_cls + 2.1 + 7.9, 10, 4, 0.8)
 
-                telno = BlankCheckValue(dr("todoke_name2"), TypeS.asString)
+                telno = BlankCheckValue(dr("todoke_name2"), TypeS.Str)
                 ClsList.stringLT(telno, x_cls + 1.6, y_cls + 3.1, 11, 5, 0.5)
                 ClsList.stringLT(telno, x_cls + 1.6, y_cls + 2.9 + 7.9, 10, 7, 0.4)
                 ClsList.stringLT(telno, x_cls + 1.6 + 9.8, y_cls + 2.9 + 7.9, 10, 5.5, 0.4)
 
-                telno = BlankCheckValue(dr("todoke_name"), TypeS.asString) + " "
-                Dim temp As Object = BlankCheckValue(dr("todoke_keisyo"), TypeS.asString)
+                telno = BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
+                Dim temp As Object = BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                 ' 002 adds 御中 and 003 adds 先生. 001 and any other code add 様, after a space.
                 Select Case temp
                     Case "001"
@@ -517,29 +517,29 @@ Public Class Cpt_A5_laser_collect_a4_new
                 If dr("irai_id").ToString = dr("todoke_id").ToString Then
                     Select Case dr("irai_print_kbn").ToString
                         Case "1"
-                            ClsList.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.asString), x_cls + 1.9, y_cls + 4.15, 10, 2.2, 0.3)
-                            ClsList.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.asString), x_cls + 1.9, y_cls + 4.2 + 7.4, 10, 2.2, 0.3)
-                            ClsList.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.asString), x_cls + 1.9 + 10, y_cls + 4.2 + 7.4, 10, 2.2, 0.3)
-                            If BlankCheckValue(dr("irai_zip"), TypeS.asString) = "" Then
+                            ClsList.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), x_cls + 1.9, y_cls + 4.15, 10, 2.2, 0.3)
+                            ClsList.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), x_cls + 1.9, y_cls + 4.2 + 7.4, 10, 2.2, 0.3)
+                            ClsList.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), x_cls + 1.9 + 10, y_cls + 4.2 + 7.4, 10, 2.2, 0.3)
+                            If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                                 telno = ""
                             Else
-                                telno = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.asString), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.asString), 4)
+                                telno = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                             End If
                             ClsList.stringLT(telno, x_cls + 5.4, y_cls + 4.15, 10, 1.2, 0.3)
                             ClsList.stringLT(telno, x_cls + 5.4, y_cls + 4.2 + 7.4, 10, 1.2, 0.3)
                             ClsList.stringLT(telno, x_cls + 5.4 + 9, y_cls + 4.2 + 7.4, 10, 1.2, 0.3)
 
-                            telno = BlankCheckValue(dr("irai_add1"), TypeS.asString) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.asString)
+                            telno = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                             ClsList.stringLT(telno, x_cls + 1.9, y_cls + 4.45, 10, 5, 0.6)
                             ClsList.stringLT(telno, x_cls + 1.9, y_cls + 4.5 + 7.4, 10, 7, 0.6)
                             ClsList.stringLT(telno, x_cls + 1.9 + 10, y_cls + 4.5 + 7.4, 10, 6, 0.5)
-                            telno = BlankCheckValue(dr("irai_name2"), TypeS.asString)
+                            telno = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                             ClsList.stringLT(telno, x_cls + 1.9, y_cls + 5.05, 10, 5, 0.3)
                             ClsList.stringLT(telno, x_cls + 1.9, y_cls + 5.1 + 7.4, 10, 7, 0.3)
                             ClsList.stringLT(telno, x_cls + 1.9 + 10, y_cls + 5.01 + 7.4, 10, 6, 0.3)
 
-                            telno = BlankCheckValue(dr("irai_name"), TypeS.asString) + " "
-                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.asString)
+                            telno = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                                 Case "001"
                                     telno = telno & "様"
                                 Case "002"
@@ -553,57 +553,57 @@ Public Class Cpt_A5_laser_collect_a4_new
                             ClsList.stringLT(telno, x_cls + 1.9, y_cls + 5.4 + 7.4, 10, 7, 0.3)
                             ClsList.stringLT(telno, x_cls + 1.9 + 10, y_cls + 5.25 + 7.4, 10, 6, 0.3)
                         Case "2"
-                            ClsList.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.asString), x_cls + 1.9, y_cls + 4.15, 10, 2.2, 0.3)
-                            ClsList.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.asString), x_cls + 1.9, y_cls + 4.2 + 7.4, 10, 2.2, 0.3)
-                            ClsList.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.asString), x_cls + 1.9 + 10, y_cls + 4.2 + 7.4, 10, 2.2, 0.3)
-                            If BlankCheckValue(dr("company_zip"), TypeS.asString) = "" Then
+                            ClsList.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str), x_cls + 1.9, y_cls + 4.15, 10, 2.2, 0.3)
+                            ClsList.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str), x_cls + 1.9, y_cls + 4.2 + 7.4, 10, 2.2, 0.3)
+                            ClsList.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str), x_cls + 1.9 + 10, y_cls + 4.2 + 7.4, 10, 2.2, 0.3)
+                            If BlankCheckValue(dr("company_zip"), TypeS.Str) = "" Then
                                 telno = ""
                             Else
-                                telno = "〒" & Mid(BlankCheckValue(dr("company_zip"), TypeS.asString), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.asString), 4)
+                                telno = "〒" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 4)
                             End If
                             ClsList.stringLT(telno, x_cls + 5.4, y_cls + 4.15, 10, 1.2, 0.3)
                             ClsList.stringLT(telno, x_cls + 5.4, y_cls + 4.2 + 7.4, 10, 1.2, 0.3)
                             ClsList.stringLT(telno, x_cls + 5.4 + 9, y_cls + 4.2 + 7.4, 10, 1.2, 0.3)
 
-                            telno = BlankCheckValue(dr("company_add1"), TypeS.asString) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.asString)
+                            telno = BlankCheckValue(dr("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Str)
                             ClsList.stringLT(telno, x_cls + 1.9, y_cls + 4.45, 10, 5, 0.6)
                             ClsList.stringLT(telno, x_cls + 1.9, y_cls + 4.5 + 7.4, 10, 7, 0.6)
                             ClsList.stringLT(telno, x_cls + 1.9 + 10, y_cls + 4.5 + 7.4, 10, 6, 0.5)
 
-                            telno = BlankCheckValue(dr("company_name"), TypeS.asString)
+                            telno = BlankCheckValue(dr("company_name"), TypeS.Str)
                             ClsList.stringLT(telno, x_cls + 1.9, y_cls + 5.05, 10, 5, 0.3)
                             ClsList.stringLT(telno, x_cls + 1.9, y_cls + 5.1 + 7.4, 10, 7, 0.3)
                             ClsList.stringLT(telno, x_cls + 1.9 + 10, y_cls + 5.01 + 7.4, 10, 6, 0.3)
 
-                            telno = BlankCheckValue(dr("daihyo_name"), TypeS.asString) + " "
+                            telno = BlankCheckValue(dr("daihyo_name"), TypeS.Str) + " "
                             ClsList.stringLT(telno, x_cls + 1.9, y_cls + 5.35, 10, 5, 0.3)
                             ClsList.stringLT(telno, x_cls + 1.9, y_cls + 5.4 + 7.4, 10, 7, 0.3)
                             ClsList.stringLT(telno, x_cls + 1.9 + 10, y_cls + 5.25 + 7.4, 10, 6, 0.3)
                     End Select
                 Else
-                    ClsList.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.asString), x_cls + 1.9, y_cls + 4.15, 10, 2.2, 0.3)
-                    ClsList.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.asString), x_cls + 1.9, y_cls + 4.2 + 7.4, 10, 2.2, 0.3)
-                    ClsList.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.asString), x_cls + 1.9 + 10, y_cls + 4.2 + 7.4, 10, 2.2, 0.3)
-                    If BlankCheckValue(dr("irai_zip"), TypeS.asString) = "" Then
+                    ClsList.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), x_cls + 1.9, y_cls + 4.15, 10, 2.2, 0.3)
+                    ClsList.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), x_cls + 1.9, y_cls + 4.2 + 7.4, 10, 2.2, 0.3)
+                    ClsList.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), x_cls + 1.9 + 10, y_cls + 4.2 + 7.4, 10, 2.2, 0.3)
+                    If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                         telno = ""
                     Else
-                        telno = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.asString), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.asString), 4)
+                        telno = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                     End If
                     ClsList.stringLT(telno, x_cls + 5.4, y_cls + 4.15, 10, 1.2, 0.3)
                     ClsList.stringLT(telno, x_cls + 5.4, y_cls + 4.2 + 7.4, 10, 1.2, 0.3)
                     ClsList.stringLT(telno, x_cls + 5.4 + 9, y_cls + 4.2 + 7.4, 10, 1.2, 0.3)
 
-                    telno = BlankCheckValue(dr("irai_add1"), TypeS.asString) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.asString)
+                    telno = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                     ClsList.stringLT(telno, x_cls + 1.9, y_cls + 4.45, 10, 5, 0.6)
                     ClsList.stringLT(telno, x_cls + 1.9, y_cls + 4.5 + 7.4, 10, 7, 0.6)
                     ClsList.stringLT(telno, x_cls + 1.9 + 10, y_cls + 4.5 + 7.4, 10, 6, 0.5)
-                    telno = BlankCheckValue(dr("irai_name2"), TypeS.asString)
+                    telno = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                     ClsList.stringLT(telno, x_cls + 1.9, y_cls + 5.05, 10, 5, 0.3)
                     ClsList.stringLT(telno, x_cls + 1.9, y_cls + 5.1 + 7.4, 10, 7, 0.3)
                     ClsList.stringLT(telno, x_cls + 1.9 + 10, y_cls + 5.01 + 7.4, 10, 6, 0.3)
 
-                    telno = BlankCheckValue(dr("irai_name"), TypeS.asString) + " "
-                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.asString)
+                    telno = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                         Case "001"
                             telno = telno & "様"
                         Case "002"
@@ -625,7 +625,7 @@ Public Class Cpt_A5_laser_collect_a4_new
                 If dr("print_flg1").ToString = "1" Then
                     ' A quantity of 0 leaves the name alone; otherwise " × n" is appended, so the
                     ' sample rows print "... × 9999".
-                    telno = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.asString) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.asNumeric) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.asNumeric).ToString), TypeS.asString)
+                    telno = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                     ClsList.stringLT(telno, x_cls + 1.9, y_cls + 5.7, 10, 4, 0.45)
                     ClsList.stringLT(telno, x_cls + 1.9, y_cls + 5.7 + 7.4, 8, 7, 0.2)
                     ClsList.stringLT(telno, x_cls + 1.9 + 10, y_cls + 5.55 + 7.4, 8, 6, 0.2)
@@ -634,7 +634,7 @@ Public Class Cpt_A5_laser_collect_a4_new
                 '品名
                 telno = ""
                 If dr("print_flg2").ToString = "1" Then
-                    telno = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.asString) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.asNumeric) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.asNumeric).ToString), TypeS.asString)
+                    telno = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                     ClsList.stringLT(telno, x_cls + 1.9, y_cls + 6.1, 10, 4, 0.45)
                     ClsList.stringLT(telno, x_cls + 1.9, y_cls + 5.9 + 7.4, 8, 7, 0.2)
                     ClsList.stringLT(telno, x_cls + 1.9 + 10, y_cls + 5.75 + 7.4, 8, 6, 0.2)
@@ -644,7 +644,7 @@ Public Class Cpt_A5_laser_collect_a4_new
                 '品名
                 telno = ""
                 If dr("print_flg3").ToString = "1" Then
-                    telno = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.asString) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.asNumeric) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.asNumeric).ToString), TypeS.asString)
+                    telno = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                     ClsList.stringLT(telno, x_cls + 1.9, y_cls + 6.5, 10, 4, 0.45)
                     ClsList.stringLT(telno, x_cls + 1.9, y_cls + 6.1 + 7.4, 8, 7, 0.2)
                     ClsList.stringLT(telno, x_cls + 1.9 + 10, y_cls + 5.95 + 7.4, 8, 6, 0.2)
@@ -652,17 +652,17 @@ Public Class Cpt_A5_laser_collect_a4_new
 
                 telno = ""
                 If dr("tekiyo_print_kbn").ToString = "1" Then
-                    telno = BlankCheckValue(dr("tekiyo"), TypeS.asString)
+                    telno = BlankCheckValue(dr("tekiyo"), TypeS.Str)
                     ClsList.stringLT(telno, x_cls + 1.9, y_cls + 6.95, 10, 2.6, 0.6)
                 End If
                 telno = ""
                 If dr("nosi_print_kbn").ToString = "1" Then
-                    telno = BlankCheckValue(dr("nosi"), TypeS.asString)
+                    telno = BlankCheckValue(dr("nosi"), TypeS.Str)
                     ClsList.stringLT(telno, x_cls + 1.9, y_cls + 7.55, 10, 2.6, 0.3)
                 End If
 
                 'お問い合わせ番号設定 （000～999 + auto_no）
-                toiawase_no = BlankCheckValue(dr("toiawase"), TypeS.asString)
+                toiawase_no = BlankCheckValue(dr("toiawase"), TypeS.Str)
                 ' toiawase must have at least 12 characters. It is shown as 4-4-4, so
                 ' "111111111111" prints as "1111-1111-1111". An empty value skips both the text
                 ' and the barcode.
@@ -697,12 +697,12 @@ Public Class Cpt_A5_laser_collect_a4_new
                 If dr("ukedt_print_kbn").ToString = "1" Then
                     ' PadLeft(4) guarantees four characters for Substring(2, 2), so a four-digit
                     ' year prints its last two digits.
-                    ClsList.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.asString).ToString.PadLeft(4).Substring(2, 2), x_cls + 9.1, y_cls + 1.7, 8, 0.4, 0.3)
-                    ClsList.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.asString).ToString.PadLeft(2), x_cls + 9.8, y_cls + 1.7, 8, 0.4, 0.3)
-                    ClsList.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.asString).ToString.PadLeft(2), x_cls + 10.3, y_cls + 1.7, 8, 0.4, 0.3)
-                    ClsList.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.asString).ToString.PadLeft(4).Substring(2, 2), x_cls + 9.1, y_cls + 1.7 + 7.9, 8, 0.4, 0.3)
-                    ClsList.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.asString).ToString.PadLeft(2), x_cls + 9.8, y_cls + 1.7 + 7.9, 8, 0.4, 0.3)
-                    ClsList.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.asString).ToString.PadLeft(2), x_cls + 10.3, y_cls + 1.7 + 7.9, 8, 0.4, 0.3)
+                    ClsList.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4).Substring(2, 2), x_cls + 9.1, y_cls + 1.7, 8, 0.4, 0.3)
+                    ClsList.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2), x_cls + 9.8, y_cls + 1.7, 8, 0.4, 0.3)
+                    ClsList.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2), x_cls + 10.3, y_cls + 1.7, 8, 0.4, 0.3)
+                    ClsList.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4).Substring(2, 2), x_cls + 9.1, y_cls + 1.7 + 7.9, 8, 0.4, 0.3)
+                    ClsList.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2), x_cls + 9.8, y_cls + 1.7 + 7.9, 8, 0.4, 0.3)
+                    ClsList.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2), x_cls + 10.3, y_cls + 1.7 + 7.9, 8, 0.4, 0.3)
                 End If
 
                 '配達希望日
@@ -787,7 +787,7 @@ Public Class Cpt_A5_laser_collect_a4_new
 
                 '発店コード
                 telno = ""
-                telno = BlankCheckValue(dr("lcd"), TypeS.asString)
+                telno = BlankCheckValue(dr("lcd"), TypeS.Str)
                 ClsList.stringLT(telno, x_cls + 2.7, y_cls + 8.2, 7, 1, 0.3)
                 ClsList.stringLT(telno, x_cls + 9.9, y_cls + 8.43 + 5.2, 7, 1, 0.3)
                 ClsList.stringLT("0120-01-9625", x_cls + 4.7, y_cls + 8.45 + 5.2, 8, 2.2, 0.4)
@@ -799,24 +799,24 @@ Public Class Cpt_A5_laser_collect_a4_new
                 ClsList.stringLT(se_date.Year.ToString.Substring(2, 2) + "年" + se_date.Month.ToString("00") + "月" + se_date.Day.ToString("00") + "日迄", x_cls + 3.3, y_cls + 7.9, 7, 2.2, 0.4)
 
                 'お届け電話
-                ClsList.stringLC("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.asString), x_cls + 11.5, y_cls + 0.7, 12, 6.5, 0.5)
+                ClsList.stringLC("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str), x_cls + 11.5, y_cls + 0.7, 12, 6.5, 0.5)
                 ' From x 11.5 on, the fields are drawn once, on the right-hand part of the slip.
                 telno = ""
-                If BlankCheckValue(dr("todoke_zip"), TypeS.asString) = "" Then
+                If BlankCheckValue(dr("todoke_zip"), TypeS.Str) = "" Then
                     telno = ""
                 Else
-                    telno = "〒" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.asString), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.asString), 4)
+                    telno = "〒" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 4)
                 End If
                 ClsList.stringLC(telno, x_cls + 11.5, y_cls + 1.1, 12, 6.5, 0.5)
                 telno = ""
-                telno = BlankCheckValue(dr("todoke_add1"), TypeS.asString) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.asString)
+                telno = BlankCheckValue(dr("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.Str)
                 ClsList.stringLT(telno, x_cls + 11.5, y_cls + 1.5, 12, 6.5, 1.6)
                 telno = ""
-                telno = BlankCheckValue(dr("todoke_name2"), TypeS.asString)
+                telno = BlankCheckValue(dr("todoke_name2"), TypeS.Str)
                 ClsList.stringLT(telno, x_cls + 11.5, y_cls + 3.0, 11, 6.5, 0.5)
                 telno = ""
-                telno = BlankCheckValue(dr("todoke_name"), TypeS.asString) + " "
-                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.asString)
+                telno = BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         telno = telno & "様"
                     Case "002"
@@ -833,19 +833,19 @@ Public Class Cpt_A5_laser_collect_a4_new
                 If dr("irai_id").ToString = dr("todoke_id").ToString Then
                     Select Case dr("irai_print_kbn").ToString
                         Case "1"
-                            ClsList.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.asString), x_cls + 11.9, y_cls + 4.05, 11, 2.2, 0.5)
-                            If BlankCheckValue(dr("irai_zip"), TypeS.asString) = "" Then
+                            ClsList.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), x_cls + 11.9, y_cls + 4.05, 11, 2.2, 0.5)
+                            If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                                 telno = ""
                             Else
-                                telno = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.asString), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.asString), 4)
+                                telno = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                             End If
                             ClsList.stringLT(telno, x_cls + 15.6, y_cls + 4.05, 11, 1.2, 0.5)
-                            telno = BlankCheckValue(dr("irai_add1"), TypeS.asString) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.asString)
+                            telno = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                             ClsList.stringLT(telno, x_cls + 11.9, y_cls + 4.35, 11, 6, 0.7)
-                            telno = BlankCheckValue(dr("irai_name2"), TypeS.asString)
+                            telno = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                             ClsList.stringLT(telno, x_cls + 11.9, y_cls + 5.04, 11, 6, 0.4)
-                            telno = BlankCheckValue(dr("irai_name"), TypeS.asString) + " "
-                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.asString)
+                            telno = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                                 Case "001"
                                     telno = telno & "様"
                                 Case "002"
@@ -857,34 +857,34 @@ Public Class Cpt_A5_laser_collect_a4_new
                             End Select
                             ClsList.stringLT(telno, x_cls + 11.9, y_cls + 5.43, 11, 6, 0.4)
                         Case "2"
-                            ClsList.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.asString), x_cls + 11.9, y_cls + 4.05, 11, 2.2, 0.5)
-                            If BlankCheckValue(dr("company_zip"), TypeS.asString) = "" Then
+                            ClsList.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str), x_cls + 11.9, y_cls + 4.05, 11, 2.2, 0.5)
+                            If BlankCheckValue(dr("company_zip"), TypeS.Str) = "" Then
                                 telno = ""
                             Else
-                                telno = "〒" & Mid(BlankCheckValue(dr("company_zip"), TypeS.asString), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.asString), 4)
+                                telno = "〒" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 4)
                             End If
                             ClsList.stringLT(telno, x_cls + 15.6, y_cls + 4.05, 11, 1.2, 0.5)
-                            telno = BlankCheckValue(dr("company_add1"), TypeS.asString) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.asString)
+                            telno = BlankCheckValue(dr("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Str)
                             ClsList.stringLT(telno, x_cls + 11.9, y_cls + 4.35, 11, 6, 0.7)
-                            telno = BlankCheckValue(dr("company_name"), TypeS.asString)
+                            telno = BlankCheckValue(dr("company_name"), TypeS.Str)
                             ClsList.stringLT(telno, x_cls + 11.9, y_cls + 5.04, 11, 6, 0.4)
-                            telno = BlankCheckValue(dr("daihyo_name"), TypeS.asString) + " "
+                            telno = BlankCheckValue(dr("daihyo_name"), TypeS.Str) + " "
                             ClsList.stringLT(telno, x_cls + 11.9, y_cls + 5.43, 11, 6, 0.4)
                     End Select
                 Else
-                    ClsList.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.asString), x_cls + 11.9, y_cls + 4.05, 11, 2.2, 0.5)
-                    If BlankCheckValue(dr("irai_zip"), TypeS.asString) = "" Then
+                    ClsList.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), x_cls + 11.9, y_cls + 4.05, 11, 2.2, 0.5)
+                    If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                         telno = ""
                     Else
-                        telno = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.asString), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.asString), 4)
+                        telno = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                     End If
                     ClsList.stringLT(telno, x_cls + 15.6, y_cls + 4.05, 11, 1.2, 0.5)
-                    telno = BlankCheckValue(dr("irai_add1"), TypeS.asString) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.asString)
+                    telno = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                     ClsList.stringLT(telno, x_cls + 11.9, y_cls + 4.35, 11, 6, 0.7)
-                    telno = BlankCheckValue(dr("irai_name2"), TypeS.asString)
+                    telno = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                     ClsList.stringLT(telno, x_cls + 11.9, y_cls + 5.04, 11, 6, 0.4)
-                    telno = BlankCheckValue(dr("irai_name"), TypeS.asString) + " "
-                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.asString)
+                    telno = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                         Case "001"
                             telno = telno & "様"
                         Case "002"
@@ -901,32 +901,32 @@ Public Class Cpt_A5_laser_collect_a4_new
                 '品名
                 telno = ""
                 If dr("print_flg1").ToString = "1" Then
-                    telno = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.asString) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.asNumeric) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.asNumeric).ToString), TypeS.asString)
+                    telno = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                     ClsList.stringLT(telno, x_cls + 11.9, y_cls + 5.8, 8, 5.6, 0.25)
                 End If
 
                 '品名
                 telno = ""
                 If dr("print_flg2").ToString = "1" Then
-                    telno = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.asString) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.asNumeric) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.asNumeric).ToString), TypeS.asString)
+                    telno = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                     ClsList.stringLT(telno, x_cls + 11.9, y_cls + 6.04, 8, 5.6, 0.25)
                 End If
 
                 '品名
                 telno = ""
                 If dr("print_flg3").ToString = "1" Then
-                    telno = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.asString) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.asNumeric) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.asNumeric).ToString), TypeS.asString)
+                    telno = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                     ClsList.stringLT(telno, x_cls + 11.9, y_cls + 6.29, 8, 5.6, 0.25)
                 End If
 
                 telno = ""
                 If dr("tekiyo_print_kbn").ToString = "1" Then
-                    telno = BlankCheckValue(dr("tekiyo"), TypeS.asString)
+                    telno = BlankCheckValue(dr("tekiyo"), TypeS.Str)
                     ClsList.stringLT(telno, x_cls + 11.9, y_cls + 6.6, 8, 5.6, 0.3)
                 End If
                 telno = ""
                 If dr("nosi_print_kbn").ToString = "1" Then
-                    telno = BlankCheckValue(dr("nosi"), TypeS.asString)
+                    telno = BlankCheckValue(dr("nosi"), TypeS.Str)
                     ClsList.stringLT(telno, x_cls + 11.9, y_cls + 6.9, 8, 5.6, 0.3)
                 End If
 
@@ -958,9 +958,9 @@ Public Class Cpt_A5_laser_collect_a4_new
 
                 'ネットDB発送日は出力する
                 If dr("ukedt_print_kbn").ToString = "1" Then
-                    ClsList.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.asString).ToString.PadLeft(4).Substring(2, 2), x_cls + 18.1, y_cls + 0.6, 8, 0.4, 0.3)
-                    ClsList.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.asString).ToString.PadLeft(2), x_cls + 18.8, y_cls + 0.6, 8, 0.4, 0.3)
-                    ClsList.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.asString).ToString.PadLeft(2), x_cls + 19.35, y_cls + 0.6, 8, 0.4, 0.3)
+                    ClsList.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4).Substring(2, 2), x_cls + 18.1, y_cls + 0.6, 8, 0.4, 0.3)
+                    ClsList.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2), x_cls + 18.8, y_cls + 0.6, 8, 0.4, 0.3)
+                    ClsList.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2), x_cls + 19.35, y_cls + 0.6, 8, 0.4, 0.3)
                 End If
 
                 '配達希望日
@@ -1015,7 +1015,7 @@ Public Class Cpt_A5_laser_collect_a4_new
                 End Select
                 '発店コード
                 telno = ""
-                telno = BlankCheckValue(dr("lcd"), TypeS.asString)
+                telno = BlankCheckValue(dr("lcd"), TypeS.Str)
                 ClsList.stringLT(telno, x_cls + 12.7, y_cls + 7.55, 7, 1, 0.3)
                 'お問い合わせ電話番号
                 ClsList.stringLT("0120-01-9625", x_cls + 11.7, y_cls + 8.1, 8, 2.2, 0.4)

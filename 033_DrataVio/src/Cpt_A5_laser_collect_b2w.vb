@@ -283,20 +283,20 @@ Public Class Cpt_A5_laser_collect_b2w
                     For Each dr1 As DataRow In ds.Tables(0).Rows
                         ' Only rows whose prtno is "152" are kept. A missing column in the XML
                         ' throws and ends loading at that row.
-                        If BlankCheckValue(dr1("prtno"), TypeS.typString).ToString = "152" Then
+                        If BlankCheckValue(dr1("prtno"), TypeS.Str).ToString = "152" Then
                             ' Index layout read by pd_PrintPage: 0 prtno, 1-2 x and y, 3-4 x1 and
                             ' y1, 5 wid, 6 heig, 7 syurui (kind), 8 text, 9 font size.
                             Dim val As String() = Array.CreateInstance(GetType(String), 10)
-                            val(0) = BlankCheckValue(dr1("prtno"), TypeS.typString).ToString  'prtno
-                            val(1) = BlankCheckValue(dr1("x"), TypeS.typString).ToString 'x
-                            val(2) = BlankCheckValue(dr1("y"), TypeS.typString).ToString 'y
-                            val(3) = BlankCheckValue(dr1("x1"), TypeS.typString).ToString 'x1
-                            val(4) = BlankCheckValue(dr1("y1"), TypeS.typString).ToString 'y1
-                            val(5) = BlankCheckValue(dr1("wid"), TypeS.typString).ToString 'wid
-                            val(6) = BlankCheckValue(dr1("heig"), TypeS.typString).ToString 'heig
-                            val(7) = BlankCheckValue(dr1("syurui"), TypeS.typString).ToString 'syurui
-                            val(8) = BlankCheckValue(dr1("moji"), TypeS.typString).ToString
-                            val(9) = BlankCheckValue(dr1("mojisize"), TypeS.typString).ToString
+                            val(0) = BlankCheckValue(dr1("prtno"), TypeS.Str).ToString  'prtno
+                            val(1) = BlankCheckValue(dr1("x"), TypeS.Str).ToString 'x
+                            val(2) = BlankCheckValue(dr1("y"), TypeS.Str).ToString 'y
+                            val(3) = BlankCheckValue(dr1("x1"), TypeS.Str).ToString 'x1
+                            val(4) = BlankCheckValue(dr1("y1"), TypeS.Str).ToString 'y1
+                            val(5) = BlankCheckValue(dr1("wid"), TypeS.Str).ToString 'wid
+                            val(6) = BlankCheckValue(dr1("heig"), TypeS.Str).ToString 'heig
+                            val(7) = BlankCheckValue(dr1("syurui"), TypeS.Str).ToString 'syurui
+                            val(8) = BlankCheckValue(dr1("moji"), TypeS.Str).ToString
+                            val(9) = BlankCheckValue(dr1("mojisize"), TypeS.Str).ToString
                             fixprintdata.Add(val)
                         End If
                     Next
@@ -383,7 +383,7 @@ Public Class Cpt_A5_laser_collect_b2w
             Dim toiawase As String
             Dim kibo_dt As Date
 
-            If BlankCheckValue(dr("siwake_cd").ToString, TypeS.typString) = "" Then
+            If BlankCheckValue(dr("siwake_cd").ToString, TypeS.Str) = "" Then
                 siwake_cd = ""
             Else
                 ' Takes characters 2 to 7 of siwake_cd, so the stored value needs at least 7
@@ -418,31 +418,31 @@ Public Class Cpt_A5_laser_collect_b2w
             mystr = ""
             ' Each recipient field is drawn in three places: the upper-left block, the same block
             ' 7.9 units lower, and a block 9.9 units to the right of that.
-            oJob.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.typString), topx + 1.6, topy + 1.7, 11, 3.5, 0.5)
-            oJob.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.typString), topx + 1.6, topy + 1.7 + 7.9, 10, 3.5, 0.5)
-            oJob.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.typString), topx + 1.7 + 9.9, topy + 1.73 + 7.9, 9, 3.5, 0.5)
-            If BlankCheckValue(dr("todoke_zip"), TypeS.typString) = "" Then
+            oJob.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str), topx + 1.6, topy + 1.7, 11, 3.5, 0.5)
+            oJob.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str), topx + 1.6, topy + 1.7 + 7.9, 10, 3.5, 0.5)
+            oJob.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str), topx + 1.7 + 9.9, topy + 1.73 + 7.9, 9, 3.5, 0.5)
+            If BlankCheckValue(dr("todoke_zip"), TypeS.Str) = "" Then
                 mystr = ""
             Else
                 ' Postcode shown as "〒" + first 3 + "-" + rest, so "1234567" becomes "〒123-4567".
                 ' Mid does not throw on short values, so "12" becomes "〒12-".
-                mystr = "〒" & Mid(CStr(BlankCheckValue(dr("todoke_zip"), TypeS.typString)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("todoke_zip"), TypeS.typString)), 4)
+                mystr = "〒" & Mid(CStr(BlankCheckValue(dr("todoke_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("todoke_zip"), TypeS.Str)), 4)
             End If
             oJob.stringLT(mystr, topx + 5.2, topy + 1.7, 11, 2, 0.5)
             oJob.stringLT(mystr, topx + 5.7, topy + 1.7 + 7.9, 10, 2, 0.5)
             oJob.stringLT(mystr, topx + 5.4 + 9.05, topy + 1.73 + 7.9, 9, 2, 0.5)
-            mystr = BlankCheckValue(dr("todoke_add1"), TypeS.typString) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.typString)
+            mystr = BlankCheckValue(dr("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.Str)
             oJob.stringLT(mystr, topx + 1.6, topy + 2.1, 12, 5, 1)
             oJob.stringLT(mystr, topx + 1.6, topy + 2.1 + 7.9, 10, 7, 0.8)
             oJob.stringLT(mystr, topx + 1.7 + 9.9, topy + 2.05 + 7.9, 10, 4, 0.8)
-            mystr = BlankCheckValue(dr("todoke_name2"), TypeS.typString)
+            mystr = BlankCheckValue(dr("todoke_name2"), TypeS.Str)
             oJob.stringLT(mystr, topx + 1.6, topy + 3.1, 11, 5, 0.5)
             oJob.stringLT(mystr, topx + 1.6, topy + 2.9 + 7.9, 10, 7, 0.4)
             oJob.stringLT(mystr, topx + 1.7 + 9.9, topy + 2.85 + 7.9, 10, 5.5, 0.4)
-            mystr = BlankCheckValue(dr("todoke_name"), TypeS.typString) + " "
+            mystr = BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
             ' Honorific: "001" 様, "002" 御中, "003" 先生. Any other value, including blank, falls back
             ' to 様.
-            Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.typString)
+            Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     mystr &= "様"
                 Case "002"
@@ -465,27 +465,27 @@ Public Class Cpt_A5_laser_collect_b2w
             If dr("irai_id").ToString = dr("todoke_id").ToString Then
                 Select Case dr("irai_print_kbn").ToString
                     Case "1"
-                        oJob.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.typString), topx + 1.9, topy + 4.1, 10, 2.2, 0.3)
-                        oJob.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.typString), topx + 1.9, topy + 4.2 + 7.4, 10, 2.2, 0.3)
-                        oJob.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.typString), topx + 1.95 + 10.0, topy + 4.09 + 7.4, 10, 2.2, 0.3)
-                        If BlankCheckValue(dr("irai_zip"), TypeS.typString) = "" Then
+                        oJob.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), topx + 1.9, topy + 4.1, 10, 2.2, 0.3)
+                        oJob.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), topx + 1.9, topy + 4.2 + 7.4, 10, 2.2, 0.3)
+                        oJob.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), topx + 1.95 + 10.0, topy + 4.09 + 7.4, 10, 2.2, 0.3)
+                        If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                             mystr = ""
                         Else
-                            mystr = "〒" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.typString)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.typString)), 4)
+                            mystr = "〒" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.Str)), 4)
                         End If
                         oJob.stringLT(mystr, topx + 5.4, topy + 4.1, 10, 1.2, 0.3)
                         oJob.stringLT(mystr, topx + 5.4, topy + 4.2 + 7.4, 10, 1.2, 0.3)
                         oJob.stringLT(mystr, topx + 5.45 + 9.0, topy + 4.09 + 7.4, 10, 1.2, 0.3)
-                        mystr = BlankCheckValue(dr("irai_add1"), TypeS.typString) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.typString)
+                        mystr = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                         oJob.stringLT(mystr, topx + 1.9, topy + 4.4, 10, 4.5, 0.6)
                         oJob.stringLT(mystr, topx + 1.9, topy + 4.4 + 7.45, 10, 7, 0.6)
                         oJob.stringLT(mystr, topx + 1.95 + 10.0, topy + 4.39 + 7.4, 10, 4.8, 0.5)
-                        mystr = BlankCheckValue(dr("irai_name2"), TypeS.typString)
+                        mystr = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                         oJob.stringLT(mystr, topx + 1.9, topy + 5.0, 10, 4.5, 0.3)
                         oJob.stringLT(mystr, topx + 1.9, topy + 5.0 + 7.4, 10, 7, 0.3)
                         oJob.stringLT(mystr, topx + 1.95 + 10.0, topy + 5.0 + 7.3, 10, 4.8, 0.3)
-                        mystr = BlankCheckValue(dr("irai_name"), TypeS.typString) + " "
-                        Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.typString)
+                        mystr = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 mystr &= "様"
                             Case "002"
@@ -499,52 +499,52 @@ Public Class Cpt_A5_laser_collect_b2w
                         oJob.stringLT(mystr, topx + 1.9, topy + 5.3 + 7.4, 10, 7, 0.3)
                         oJob.stringLT(mystr, topx + 1.95 + 10.0, topy + 5.24 + 7.3, 10, 5, 0.3)
                     Case "2"
-                        oJob.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.typString), topx + 1.9, topy + 4.1, 10, 2.2, 0.3)
-                        oJob.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.typString), topx + 1.9, topy + 4.2 + 7.4, 10, 2.2, 0.3)
-                        oJob.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.typString), topx + 1.95 + 10.0, topy + 4.09 + 7.4, 10, 2.2, 0.3)
-                        If BlankCheckValue(dr("company_zip"), TypeS.typString) = "" Then
+                        oJob.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str), topx + 1.9, topy + 4.1, 10, 2.2, 0.3)
+                        oJob.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str), topx + 1.9, topy + 4.2 + 7.4, 10, 2.2, 0.3)
+                        oJob.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str), topx + 1.95 + 10.0, topy + 4.09 + 7.4, 10, 2.2, 0.3)
+                        If BlankCheckValue(dr("company_zip"), TypeS.Str) = "" Then
                             mystr = ""
                         Else
-                            mystr = "〒" & Mid(CStr(BlankCheckValue(dr("company_zip"), TypeS.typString)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("company_zip"), TypeS.typString)), 4)
+                            mystr = "〒" & Mid(CStr(BlankCheckValue(dr("company_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("company_zip"), TypeS.Str)), 4)
                         End If
                         oJob.stringLT(mystr, topx + 5.4, topy + 4.1, 10, 1.2, 0.3)
                         oJob.stringLT(mystr, topx + 5.4, topy + 4.2 + 7.4, 10, 1.2, 0.3)
                         oJob.stringLT(mystr, topx + 5.45 + 9.0, topy + 4.09 + 7.4, 10, 1.2, 0.3)
-                        mystr = BlankCheckValue(dr("company_add1"), TypeS.typString) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.typString)
+                        mystr = BlankCheckValue(dr("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Str)
                         oJob.stringLT(mystr, topx + 1.9, topy + 4.4, 10, 4.5, 0.6)
                         oJob.stringLT(mystr, topx + 1.9, topy + 4.4 + 7.45, 10, 7, 0.6)
                         oJob.stringLT(mystr, topx + 1.95 + 10.0, topy + 4.39 + 7.4, 10, 4.8, 0.5)
-                        mystr = BlankCheckValue(dr("company_name"), TypeS.typString)
+                        mystr = BlankCheckValue(dr("company_name"), TypeS.Str)
                         oJob.stringLT(mystr, topx + 1.9, topy + 5.0, 10, 4.5, 0.3)
                         oJob.stringLT(mystr, topx + 1.9, topy + 5.0 + 7.4, 10, 7, 0.3)
                         oJob.stringLT(mystr, topx + 1.95 + 10.0, topy + 5.0 + 7.3, 10, 4.8, 0.3)
-                        mystr = BlankCheckValue(dr("daihyo_name"), TypeS.typString) + " "
+                        mystr = BlankCheckValue(dr("daihyo_name"), TypeS.Str) + " "
                         oJob.stringLT(mystr, topx + 1.9, topy + 5.3, 10, 5, 0.3)
                         oJob.stringLT(mystr, topx + 1.9, topy + 5.3 + 7.4, 10, 7, 0.3)
                         oJob.stringLT(mystr, topx + 1.95 + 10.0, topy + 5.24 + 7.3, 10, 5, 0.3)
                 End Select
             Else
-                oJob.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.typString), topx + 1.9, topy + 4.1, 10, 2.2, 0.3)
-                oJob.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.typString), topx + 1.9, topy + 4.2 + 7.4, 10, 2.2, 0.3)
-                oJob.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.typString), topx + 1.95 + 10.0, topy + 4.09 + 7.4, 10, 2.2, 0.3)
-                If BlankCheckValue(dr("irai_zip"), TypeS.typString) = "" Then
+                oJob.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), topx + 1.9, topy + 4.1, 10, 2.2, 0.3)
+                oJob.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), topx + 1.9, topy + 4.2 + 7.4, 10, 2.2, 0.3)
+                oJob.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), topx + 1.95 + 10.0, topy + 4.09 + 7.4, 10, 2.2, 0.3)
+                If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                     mystr = ""
                 Else
-                    mystr = "〒" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.typString)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.typString)), 4)
+                    mystr = "〒" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.Str)), 4)
                 End If
                 oJob.stringLT(mystr, topx + 5.4, topy + 4.1, 10, 1.2, 0.3)
                 oJob.stringLT(mystr, topx + 5.4, topy + 4.2 + 7.4, 10, 1.2, 0.3)
                 oJob.stringLT(mystr, topx + 5.45 + 9.0, topy + 4.09 + 7.4, 10, 1.2, 0.3)
-                mystr = BlankCheckValue(dr("irai_add1"), TypeS.typString) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.typString)
+                mystr = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                 oJob.stringLT(mystr, topx + 1.9, topy + 4.4, 10, 4.5, 0.6)
                 oJob.stringLT(mystr, topx + 1.9, topy + 4.4 + 7.45, 10, 7, 0.6)
                 oJob.stringLT(mystr, topx + 1.95 + 10.0, topy + 4.39 + 7.4, 10, 4.8, 0.5)
-                mystr = BlankCheckValue(dr("irai_name2"), TypeS.typString)
+                mystr = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                 oJob.stringLT(mystr, topx + 1.9, topy + 5.0, 10, 4.5, 0.3)
                 oJob.stringLT(mystr, topx + 1.9, topy + 5.0 + 7.4, 10, 7, 0.3)
                 oJob.stringLT(mystr, topx + 1.95 + 10.0, topy + 5.0 + 7.3, 10, 4.8, 0.3)
-                mystr = BlankCheckValue(dr("irai_name"), TypeS.typString) + " "
-                Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.typString)
+                mystr = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                     Case "001"
                         mystr &= "様"
                     Case "002"
@@ -563,37 +563,37 @@ Public Class Cpt_A5_laser_collect_b2w
             If dr("print_flg1").ToString = "1" Then
                 ' Product line is the name plus " × quantity" unless the quantity is 0. Example:
                 ' name A with quantity 3 prints "A × 3".
-                mystr = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.typString) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.typDecimal) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.typDecimal).ToString), TypeS.typString)
+                mystr = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                 oJob.stringLT(mystr, topx + 1.9, topy + 5.7, 10, 4, 0.45)
                 oJob.stringLT(mystr, topx + 1.9, topy + 5.6 + 7.4, 8, 7, 0.2)
                 oJob.stringLT(mystr, topx + 1.95 + 10.0, topy + 5.52 + 7.3, 8, 6, 0.2)
             End If
             mystr = ""
             If dr("print_flg2").ToString = "1" Then
-                mystr = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.typString) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.typDecimal) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.typDecimal).ToString), TypeS.typString)
+                mystr = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                 oJob.stringLT(mystr, topx + 1.9, topy + 6.1, 10, 4, 0.45)
                 oJob.stringLT(mystr, topx + 1.9, topy + 5.8 + 7.4, 8, 7, 0.2)
                 oJob.stringLT(mystr, topx + 1.95 + 10.0, topy + 5.73 + 7.3, 8, 6, 0.2)
             End If
             mystr = ""
             If dr("print_flg3").ToString = "1" Then
-                mystr = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.typString) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.typDecimal) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.typDecimal).ToString), TypeS.typString)
+                mystr = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                 oJob.stringLT(mystr, topx + 1.9, topy + 6.5, 10, 4, 0.45)
                 oJob.stringLT(mystr, topx + 1.9, topy + 6.0 + 7.4, 8, 7, 0.2)
                 oJob.stringLT(mystr, topx + 1.95 + 10.0, topy + 5.92 + 7.3, 8, 6, 0.2)
             End If
             mystr = ""
             If dr("tekiyo_print_kbn").ToString = "1" Then
-                mystr = BlankCheckValue(dr("tekiyo"), TypeS.typString)
+                mystr = BlankCheckValue(dr("tekiyo"), TypeS.Str)
                 oJob.stringLT(mystr, topx + 1.9, topy + 6.93, 10, 2.6, 0.6)
             End If
             mystr = ""
             If dr("nosi_print_kbn").ToString = "1" Then
-                mystr = BlankCheckValue(dr("nosi"), TypeS.typString)
+                mystr = BlankCheckValue(dr("nosi"), TypeS.Str)
                 oJob.stringLT(mystr, topx + 1.9, topy + 7.53, 10, 2.6, 0.3)
             End If
 
-            toiawase = BlankCheckValue(dr("toiawase"), TypeS.typString)
+            toiawase = BlankCheckValue(dr("toiawase"), TypeS.Str)
             If toiawase <> "" Then
                 ' toiawase needs at least 12 characters and prints in 4-4-4 groups, for example
                 ' "111111111111" as "1111-1111-1111". A shorter value throws in Substring.
@@ -615,12 +615,12 @@ Public Class Cpt_A5_laser_collect_b2w
             If dr("ukedt_print_kbn").ToString = "1" Then
                 ' Padding to 4 before Substring(2, 2) keeps the last two digits of a four-digit
                 ' year. A shorter or empty value becomes spaces instead of throwing.
-                oJob.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.typString).ToString.PadLeft(4, " "c).Substring(2, 2), topx + 9.1, topy + 1.63, 8, 0.4, 0.3)
-                oJob.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.typString).ToString.PadLeft(2, " "c), topx + 9.81, topy + 1.63, 8, 0.4, 0.3)
-                oJob.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.typString).ToString.PadLeft(2, " "c), topx + 10.4, topy + 1.63, 8, 0.4, 0.3)
-                oJob.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.typString).ToString.PadLeft(4, " "c).Substring(2, 2), topx + 9.1, topy + 1.65 + 7.9, 8, 0.4, 0.3)
-                oJob.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.typString).ToString.PadLeft(2, " "c), topx + 9.81, topy + 1.65 + 7.9, 8, 0.4, 0.3)
-                oJob.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.typString).ToString.PadLeft(2, " "c), topx + 10.4, topy + 1.65 + 7.9, 8, 0.4, 0.3)
+                oJob.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), topx + 9.1, topy + 1.63, 8, 0.4, 0.3)
+                oJob.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), topx + 9.81, topy + 1.63, 8, 0.4, 0.3)
+                oJob.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), topx + 10.4, topy + 1.63, 8, 0.4, 0.3)
+                oJob.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), topx + 9.1, topy + 1.65 + 7.9, 8, 0.4, 0.3)
+                oJob.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), topx + 9.81, topy + 1.65 + 7.9, 8, 0.4, 0.3)
+                oJob.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), topx + 10.4, topy + 1.65 + 7.9, 8, 0.4, 0.3)
             End If
 
             ' VB treats Nothing as an empty string here, so this tests for a non-empty value. A
@@ -711,7 +711,7 @@ Public Class Cpt_A5_laser_collect_b2w
             End If
 
             mystr = ""
-            mystr = BlankCheckValue(dr("lcd"), TypeS.typString)
+            mystr = BlankCheckValue(dr("lcd"), TypeS.Str)
             oJob.stringLT(mystr, topx + 2.7, topy + 8.12, 7, 1, 0.3)
             oJob.stringLT(mystr, topx + 9.9, topy + 8.4 + 5.2, 7, 1, 0.3)
             oJob.stringLT("0120-01-9625", topx + 5.5, topy + 8.45 + 5.2, 8, 2.2, 0.4)
@@ -723,23 +723,23 @@ Public Class Cpt_A5_laser_collect_b2w
 
             ' The right-hand part of the sheet, from x 11.6, carries a single copy of the
             ' recipient block.
-            oJob.stringLC("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.typString), topx + 11.6, topy + 0.65, 12, 6.5, 0.5)
+            oJob.stringLC("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str), topx + 11.6, topy + 0.65, 12, 6.5, 0.5)
             mystr = ""
-            If BlankCheckValue(dr("todoke_zip"), TypeS.typString) = "" Then
+            If BlankCheckValue(dr("todoke_zip"), TypeS.Str) = "" Then
                 mystr = ""
             Else
-                mystr = "〒" & Mid(CStr(BlankCheckValue(dr("todoke_zip"), TypeS.typString)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("todoke_zip"), TypeS.typString)), 4)
+                mystr = "〒" & Mid(CStr(BlankCheckValue(dr("todoke_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("todoke_zip"), TypeS.Str)), 4)
             End If
             oJob.stringLC(mystr, topx + 11.6, topy + 1.05, 12, 6.5, 0.5)
             mystr = ""
-            mystr = BlankCheckValue(dr("todoke_add1"), TypeS.typString) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.typString)
+            mystr = BlankCheckValue(dr("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.Str)
             oJob.stringLT(mystr, topx + 11.6, topy + 1.45, 12, 6.5, 1.6)
             mystr = ""
-            mystr = BlankCheckValue(dr("todoke_name2"), TypeS.typString)
+            mystr = BlankCheckValue(dr("todoke_name2"), TypeS.Str)
             oJob.stringLT(mystr, topx + 11.6, topy + 2.95, 11, 6.5, 0.5)
             mystr = ""
-            mystr = BlankCheckValue(dr("todoke_name"), TypeS.typString) + " "
-            Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.typString)
+            mystr = BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
+            Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     mystr &= "様"
                 Case "002"
@@ -756,19 +756,19 @@ Public Class Cpt_A5_laser_collect_b2w
             If dr("irai_id").ToString = dr("todoke_id").ToString Then
                 Select Case dr("irai_print_kbn").ToString
                     Case "1"
-                        oJob.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.typString), topx + 12.07, topy + 3.93, 11, 2.2, 0.5)
-                        If BlankCheckValue(dr("irai_zip"), TypeS.typString) = "" Then
+                        oJob.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), topx + 12.07, topy + 3.93, 11, 2.2, 0.5)
+                        If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                             mystr = ""
                         Else
-                            mystr = "〒" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.typString)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.typString)), 4)
+                            mystr = "〒" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.Str)), 4)
                         End If
                         oJob.stringLT(mystr, topx + 15.77, topy + 3.93, 11, 1.2, 0.5)
-                        mystr = BlankCheckValue(dr("irai_add1"), TypeS.typString) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.typString)
+                        mystr = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                         oJob.stringLT(mystr, topx + 12.07, topy + 4.23, 11, 6, 0.7)
-                        mystr = BlankCheckValue(dr("irai_name2"), TypeS.typString)
+                        mystr = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                         oJob.stringLT(mystr, topx + 12.07, topy + 4.93, 11, 6, 0.4)
-                        mystr = BlankCheckValue(dr("irai_name"), TypeS.typString) + " "
-                        Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.typString)
+                        mystr = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 mystr &= "様"
                             Case "002"
@@ -780,34 +780,34 @@ Public Class Cpt_A5_laser_collect_b2w
                         End Select
                         oJob.stringLT(mystr, topx + 12.07, topy + 5.33, 11, 6, 0.4)
                     Case "2"
-                        oJob.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.typString), topx + 12.05, topy + 3.93, 11, 2.2, 0.5)
-                        If BlankCheckValue(dr("company_zip"), TypeS.typString) = "" Then
+                        oJob.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str), topx + 12.05, topy + 3.93, 11, 2.2, 0.5)
+                        If BlankCheckValue(dr("company_zip"), TypeS.Str) = "" Then
                             mystr = ""
                         Else
-                            mystr = "〒" & Mid(CStr(BlankCheckValue(dr("company_zip"), TypeS.typString)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("company_zip"), TypeS.typString)), 4)
+                            mystr = "〒" & Mid(CStr(BlankCheckValue(dr("company_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("company_zip"), TypeS.Str)), 4)
                         End If
                         oJob.stringLT(mystr, topx + 15.77, topy + 3.93, 11, 1.2, 0.5)
-                        mystr = BlankCheckValue(dr("company_add1"), TypeS.typString) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.typString)
+                        mystr = BlankCheckValue(dr("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Str)
                         oJob.stringLT(mystr, topx + 12.07, topy + 4.23, 11, 6, 0.7)
-                        mystr = BlankCheckValue(dr("company_name"), TypeS.typString)
+                        mystr = BlankCheckValue(dr("company_name"), TypeS.Str)
                         oJob.stringLT(mystr, topx + 12.07, topy + 4.93, 11, 6, 0.4)
-                        mystr = BlankCheckValue(dr("daihyo_name"), TypeS.typString) + " "
+                        mystr = BlankCheckValue(dr("daihyo_name"), TypeS.Str) + " "
                         oJob.stringLT(mystr, topx + 12.07, topy + 5.33, 11, 6, 0.4)
                 End Select
             Else
-                oJob.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.typString), topx + 12.07, topy + 3.93, 11, 2.2, 0.5)
-                If BlankCheckValue(dr("irai_zip"), TypeS.typString) = "" Then
+                oJob.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), topx + 12.07, topy + 3.93, 11, 2.2, 0.5)
+                If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                     mystr = ""
                 Else
-                    mystr = "〒" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.typString)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.typString)), 4)
+                    mystr = "〒" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.Str)), 1, 3) & "-" & Mid(CStr(BlankCheckValue(dr("irai_zip"), TypeS.Str)), 4)
                 End If
                 oJob.stringLT(mystr, topx + 15.77, topy + 3.93, 11, 1.2, 0.5)
-                mystr = BlankCheckValue(dr("irai_add1"), TypeS.typString) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.typString)
+                mystr = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                 oJob.stringLT(mystr, topx + 12.07, topy + 4.23, 11, 6, 0.7)
-                mystr = BlankCheckValue(dr("irai_name2"), TypeS.typString)
+                mystr = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                 oJob.stringLT(mystr, topx + 12.07, topy + 4.93, 11, 6, 0.4)
-                mystr = BlankCheckValue(dr("irai_name"), TypeS.typString) + " "
-                Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.typString)
+                mystr = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                     Case "001"
                         mystr &= "様"
                     Case "002"
@@ -822,27 +822,27 @@ Public Class Cpt_A5_laser_collect_b2w
 
             mystr = ""
             If dr("print_flg1").ToString = "1" Then
-                mystr = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.typString) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.typDecimal) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.typDecimal).ToString), TypeS.typString)
+                mystr = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                 oJob.stringLT(mystr, topx + 12.07, topy + 5.7, 8, 5.6, 0.25)
             End If
             mystr = ""
             If dr("print_flg2").ToString = "1" Then
-                mystr = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.typString) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.typDecimal) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.typDecimal).ToString), TypeS.typString)
+                mystr = BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                 oJob.stringLT(mystr, topx + 12.07, topy + 5.94, 8, 5.6, 0.25)
             End If
             mystr = ""
             If dr("print_flg3").ToString = "1" Then
-                mystr = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.typString) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.typDecimal) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.typDecimal).ToString), TypeS.typString)
+                mystr = BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                 oJob.stringLT(mystr, topx + 12.07, topy + 6.19, 8, 5.6, 0.25)
             End If
             mystr = ""
             If dr("tekiyo_print_kbn").ToString = "1" Then
-                mystr = BlankCheckValue(dr("tekiyo"), TypeS.typString)
+                mystr = BlankCheckValue(dr("tekiyo"), TypeS.Str)
                 oJob.stringLT(mystr, topx + 12.07, topy + 6.45, 8, 5.6, 0.3)
             End If
             mystr = ""
             If dr("nosi_print_kbn").ToString = "1" Then
-                mystr = BlankCheckValue(dr("nosi"), TypeS.typString)
+                mystr = BlankCheckValue(dr("nosi"), TypeS.Str)
                 oJob.stringLT(mystr, topx + 12.07, topy + 6.75, 8, 5.6, 0.3)
             End If
 
@@ -860,9 +860,9 @@ Public Class Cpt_A5_laser_collect_b2w
             End If
 
             If dr("ukedt_print_kbn").ToString = "1" Then
-                oJob.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.typString).ToString.PadLeft(4, " "c).Substring(2, 2), topx + 18.2, topy + 0.5, 8, 0.4, 0.3)
-                oJob.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.typString).ToString.PadLeft(2, " "c), topx + 18.9, topy + 0.5, 8, 0.4, 0.3)
-                oJob.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.typString).ToString.PadLeft(2, " "c), topx + 19.5, topy + 0.5, 8, 0.4, 0.3)
+                oJob.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), topx + 18.2, topy + 0.5, 8, 0.4, 0.3)
+                oJob.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), topx + 18.9, topy + 0.5, 8, 0.4, 0.3)
+                oJob.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), topx + 19.5, topy + 0.5, 8, 0.4, 0.3)
             End If
 
             If dr("haitatu_print_kbn").ToString = "1" AndAlso dr("kibo_dt").ToString <> Nothing Then
@@ -920,7 +920,7 @@ Public Class Cpt_A5_laser_collect_b2w
             End If
 
             mystr = ""
-            mystr = BlankCheckValue(dr("lcd"), TypeS.typString)
+            mystr = BlankCheckValue(dr("lcd"), TypeS.Str)
             oJob.stringLT(mystr, topx + 12.9, topy + 7.45, 7, 1, 0.3)
             oJob.stringLT("0120-01-9625", topx + 11.9, topy + 8.0, 8, 2.2, 0.4)
 

@@ -360,20 +360,20 @@ Public Class Cpt_A5_laser_collect_brabevik
                     For Each k In ds2.Tables(0).Rows
                         ' Only rows whose prtno is "152" are taken; other rows in the file are
                         ' ignored.
-                        If cmn.cmnModule.BlankCheckValue(k("prtno"), cmn.cmnModule.TypeS.S).ToString = "152" Then
+                        If cmn.cmnModule.BlankCheckValue(k("prtno"), cmn.cmnModule.TypeS.Str).ToString = "152" Then
                             ' All ten fields are kept as strings and are converted to numbers per
                             ' mark at print time.
                             Dim buf(9) As String '必要な個数の配列を予め生成しておく
-                            buf(0) = cmn.cmnModule.BlankCheckValue(k("prtno"), cmn.cmnModule.TypeS.S).ToString
-                            buf(1) = cmn.cmnModule.BlankCheckValue(k("x"), cmn.cmnModule.TypeS.S).ToString
-                            buf(2) = cmn.cmnModule.BlankCheckValue(k("y"), cmn.cmnModule.TypeS.S).ToString
-                            buf(3) = cmn.cmnModule.BlankCheckValue(k("x1"), cmn.cmnModule.TypeS.S).ToString
-                            buf(4) = cmn.cmnModule.BlankCheckValue(k("y1"), cmn.cmnModule.TypeS.S).ToString
-                            buf(5) = cmn.cmnModule.BlankCheckValue(k("wid"), cmn.cmnModule.TypeS.S).ToString
-                            buf(6) = cmn.cmnModule.BlankCheckValue(k("heig"), cmn.cmnModule.TypeS.S).ToString
-                            buf(7) = cmn.cmnModule.BlankCheckValue(k("syurui"), cmn.cmnModule.TypeS.S).ToString
-                            buf(8) = cmn.cmnModule.BlankCheckValue(k("moji"), cmn.cmnModule.TypeS.S).ToString
-                            buf(9) = cmn.cmnModule.BlankCheckValue(k("mojisize"), cmn.cmnModule.TypeS.S).ToString
+                            buf(0) = cmn.cmnModule.BlankCheckValue(k("prtno"), cmn.cmnModule.TypeS.Str).ToString
+                            buf(1) = cmn.cmnModule.BlankCheckValue(k("x"), cmn.cmnModule.TypeS.Str).ToString
+                            buf(2) = cmn.cmnModule.BlankCheckValue(k("y"), cmn.cmnModule.TypeS.Str).ToString
+                            buf(3) = cmn.cmnModule.BlankCheckValue(k("x1"), cmn.cmnModule.TypeS.Str).ToString
+                            buf(4) = cmn.cmnModule.BlankCheckValue(k("y1"), cmn.cmnModule.TypeS.Str).ToString
+                            buf(5) = cmn.cmnModule.BlankCheckValue(k("wid"), cmn.cmnModule.TypeS.Str).ToString
+                            buf(6) = cmn.cmnModule.BlankCheckValue(k("heig"), cmn.cmnModule.TypeS.Str).ToString
+                            buf(7) = cmn.cmnModule.BlankCheckValue(k("syurui"), cmn.cmnModule.TypeS.Str).ToString
+                            buf(8) = cmn.cmnModule.BlankCheckValue(k("moji"), cmn.cmnModule.TypeS.Str).ToString
+                            buf(9) = cmn.cmnModule.BlankCheckValue(k("mojisize"), cmn.cmnModule.TypeS.Str).ToString
                             fixprintdata.Add(buf)
                         End If
                     Next
@@ -473,7 +473,7 @@ Public Class Cpt_A5_laser_collect_brabevik
 
             Dim siwake_cd As String
             ' A blank sorting code skips both the ITF barcode and the code text.
-            If cmn.cmnModule.BlankCheckValue(dr("siwake_cd").ToString, cmn.cmnModule.TypeS.S) = "" Then
+            If cmn.cmnModule.BlankCheckValue(dr("siwake_cd").ToString, cmn.cmnModule.TypeS.Str) = "" Then
                 siwake_cd = ""
             Else
                 ' Characters 2 to 7 are kept, so a non-blank siwake_cd must be at least 7
@@ -526,7 +526,7 @@ Public Class Cpt_A5_laser_collect_brabevik
                     ' A middle pair up to 39 prints "A"; 40 and above prints a filled square and
                     ' "B". For example, "99-39-99" gives A and "99-40-99" gives B, as in the
                     ' second and third sample rows.
-                    If Convert.ToInt64(cmn.cmnModule.BlankCheckValue(c2, cmn.cmnModule.TypeS.I)) <= 39 Then
+                    If Convert.ToInt64(cmn.cmnModule.BlankCheckValue(c2, cmn.cmnModule.TypeS.Num)) <= 39 Then
                         objCL.stringLT("A", wx + 8.6, wy + 0.2, 26, 0.7, 1.2)
                     Else
                         objCL.stringLT("■", wx + 8.35, wy + 0.8, 9, 0.6, 0.4)
@@ -543,18 +543,18 @@ Public Class Cpt_A5_laser_collect_brabevik
             ' The left half repeats each field three times: on the label, 7.9 lower, and 7.9 lower
             ' and about 10 to the right. A position change usually has to be made in all three
             ' calls.
-            objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("todoke_tel"), cmn.cmnModule.TypeS.S), wx + 1.6, wy + 1.7, 1.1 * 10, 3.5, 0.5)
-            objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("todoke_tel"), cmn.cmnModule.TypeS.S), wx + 1.6, wy + 1.7 + 7.9, 1 * 10, 3.5, 0.5)
-            objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("todoke_tel"), cmn.cmnModule.TypeS.S), wx + 1.6 + 9.8, wy + 1.77 + 7.9, 0.9 * 10, 3.5, 0.5)
+            objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("todoke_tel"), cmn.cmnModule.TypeS.Str), wx + 1.6, wy + 1.7, 1.1 * 10, 3.5, 0.5)
+            objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("todoke_tel"), cmn.cmnModule.TypeS.Str), wx + 1.6, wy + 1.7 + 7.9, 1 * 10, 3.5, 0.5)
+            objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("todoke_tel"), cmn.cmnModule.TypeS.Str), wx + 1.6 + 9.8, wy + 1.77 + 7.9, 0.9 * 10, 3.5, 0.5)
 
             '2008/11/17 ADD START ------------------------------
             '届け先郵便番号表記
-            If cmn.cmnModule.BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.S) = "" Then
+            If cmn.cmnModule.BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                 tdke_j = ""
             Else
                 ' Mid does not throw on short values, so any non-blank zip prints. "1234567" gives
                 ' "〒123-4567" and "12" gives "〒12-".
-                tdke_j = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.S), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.S), 4)
+                tdke_j = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.Str), 4)
             End If
             objCL.stringLT(tdke_j, wx + 5.2, wy + 1.7, 1.1 * 10, 2, 0.5)
             objCL.stringLT(tdke_j, wx + 5.7, wy + 1.7 + 7.9, 1 * 10, 2, 0.5)
@@ -562,7 +562,7 @@ Public Class Cpt_A5_laser_collect_brabevik
 
 
             'お届け先住所１−２
-            tdke_j = cmn.cmnModule.BlankCheckValue(dr("todoke_add1"), cmn.cmnModule.TypeS.S) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr("todoke_add2"), cmn.cmnModule.TypeS.S)
+            tdke_j = cmn.cmnModule.BlankCheckValue(dr("todoke_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr("todoke_add2"), cmn.cmnModule.TypeS.Str)
 
             ' The two address parts are joined with CRLF so they print on two lines within the
             ' box.
@@ -571,16 +571,16 @@ Public Class Cpt_A5_laser_collect_brabevik
             objCL.stringLT(tdke_j, wx + 1.6 + 9.8, wy + 2.1 + 7.9, 1 * 10, 4, 0.8)
 
             'お届け先会社名様方
-            tdke_j = cmn.cmnModule.BlankCheckValue(dr("todoke_name2"), cmn.cmnModule.TypeS.S)
+            tdke_j = cmn.cmnModule.BlankCheckValue(dr("todoke_name2"), cmn.cmnModule.TypeS.Str)
             objCL.stringLT(tdke_j, wx + 1.6, wy + 3.1, 1.1 * 10, 5, 0.5)
             objCL.stringLT(tdke_j, wx + 1.6, wy + 2.9 + 7.9, 1 * 10, 7, 0.4)
             objCL.stringLT(tdke_j, wx + 1.6 + 9.8, wy + 2.9 + 7.9, 1 * 10, 5.5, 0.4)
 
             'お届け先氏名
-            tdke_j = cmn.cmnModule.BlankCheckValue(dr("todoke_name"), cmn.cmnModule.TypeS.S) & " "
+            tdke_j = cmn.cmnModule.BlankCheckValue(dr("todoke_name"), cmn.cmnModule.TypeS.Str) & " "
             ' "001" gives 様, "002" gives 御中 and "003" gives 先生. Any other value, blank included,
             ' also gives 様. The name gets a trailing space before the suffix.
-            Select Case cmn.cmnModule.BlankCheckValue(dr("todoke_keisyo"), cmn.cmnModule.TypeS.S)
+            Select Case cmn.cmnModule.BlankCheckValue(dr("todoke_keisyo"), cmn.cmnModule.TypeS.Str)
                 Case "001"
                     tdke_j = tdke_j & "様"
                 Case "002"
@@ -604,16 +604,16 @@ Public Class Cpt_A5_laser_collect_brabevik
                 Select Case dr("irai_print_kbn").ToString
                     Case "1"
                         '依頼主情報
-                        objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("irai_tel"), cmn.cmnModule.TypeS.S), wx + 1.9, wy + 4.15, 1 * 10, 2.2, 0.3)
-                        objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("irai_tel"), cmn.cmnModule.TypeS.S), wx + 1.9, wy + 4.2 + 7.4, 1 * 10, 2.2, 0.3)
-                        objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("irai_tel"), cmn.cmnModule.TypeS.S), wx + 1.9 + 10, wy + 4.2 + 7.4, 1 * 10, 2.2, 0.3)
+                        objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("irai_tel"), cmn.cmnModule.TypeS.Str), wx + 1.9, wy + 4.15, 1 * 10, 2.2, 0.3)
+                        objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("irai_tel"), cmn.cmnModule.TypeS.Str), wx + 1.9, wy + 4.2 + 7.4, 1 * 10, 2.2, 0.3)
+                        objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("irai_tel"), cmn.cmnModule.TypeS.Str), wx + 1.9 + 10, wy + 4.2 + 7.4, 1 * 10, 2.2, 0.3)
 
 
                         '2008/11/14 ADD START ---------------------------------------------
-                        If cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.S) = "" Then
+                        If cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                             tdke_j = ""
                         Else
-                            tdke_j = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.S), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.S), 4)
+                            tdke_j = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
                         End If
                         objCL.stringLT(tdke_j, wx + 5.4, wy + 4.15, 1 * 10, 1.2, 0.3)
                         objCL.stringLT(tdke_j, wx + 5.4, wy + 4.2 + 7.4, 1 * 10, 1.2, 0.3)
@@ -623,7 +623,7 @@ Public Class Cpt_A5_laser_collect_brabevik
                         '依頼主住所１−２
                         '2020/07/07 st ////////////////////////////
                         '依頼主住所他見栄え
-                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_add1"), cmn.cmnModule.TypeS.S) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr("irai_add2"), cmn.cmnModule.TypeS.S)
+                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr("irai_add2"), cmn.cmnModule.TypeS.Str)
                         objCL.stringLT(tdke_j, wx + 1.9, wy + 4.45, 1 * 10, 5, 0.6)
                         objCL.stringLT(tdke_j, wx + 1.9, wy + 4.5 + 7.4, 1 * 10, 7, 0.6)
                         objCL.stringLT(tdke_j, wx + 1.9 + 10, wy + 4.5 + 7.4, 1 * 10, 6, 0.5)
@@ -631,14 +631,14 @@ Public Class Cpt_A5_laser_collect_brabevik
 
 
                         '依頼主会社名様方
-                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_name2"), cmn.cmnModule.TypeS.S)
+                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_name2"), cmn.cmnModule.TypeS.Str)
                         objCL.stringLT(tdke_j, wx + 1.9, wy + 5.05, 1 * 10, 5, 0.3)
                         objCL.stringLT(tdke_j, wx + 1.9, wy + 5.1 + 7.4, 1 * 10, 7, 0.3)
                         objCL.stringLT(tdke_j, wx + 1.9 + 10, wy + 5.01 + 7.4, 1 * 10, 6, 0.3)
 
                         '依頼主氏名
-                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_name"), cmn.cmnModule.TypeS.S) & " "
-                        Select Case cmn.cmnModule.BlankCheckValue(dr("irai_keisyo"), cmn.cmnModule.TypeS.S)
+                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_name"), cmn.cmnModule.TypeS.Str) & " "
+                        Select Case cmn.cmnModule.BlankCheckValue(dr("irai_keisyo"), cmn.cmnModule.TypeS.Str)
                             Case "001"
                                 tdke_j = tdke_j & "様"
                             Case "002"
@@ -658,16 +658,16 @@ Public Class Cpt_A5_laser_collect_brabevik
                     Case "2"
                         '発行店情報
 
-                        objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("company_tel"), cmn.cmnModule.TypeS.S), wx + 1.9, wy + 4.15, 1 * 10, 2.2, 0.3)
-                        objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("company_tel"), cmn.cmnModule.TypeS.S), wx + 1.9, wy + 4.2 + 7.4, 1 * 10, 2.2, 0.3)
+                        objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("company_tel"), cmn.cmnModule.TypeS.Str), wx + 1.9, wy + 4.15, 1 * 10, 2.2, 0.3)
+                        objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("company_tel"), cmn.cmnModule.TypeS.Str), wx + 1.9, wy + 4.2 + 7.4, 1 * 10, 2.2, 0.3)
 
-                        objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("company_tel"), cmn.cmnModule.TypeS.S), wx + 1.9 + 10, wy + 4.2 + 7.4, 1 * 10, 2.2, 0.3)
+                        objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("company_tel"), cmn.cmnModule.TypeS.Str), wx + 1.9 + 10, wy + 4.2 + 7.4, 1 * 10, 2.2, 0.3)
 
                         '2008/11/14 ADD START ---------------------------------------------
-                        If cmn.cmnModule.BlankCheckValue(dr("company_zip"), cmn.cmnModule.TypeS.S) = "" Then
+                        If cmn.cmnModule.BlankCheckValue(dr("company_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                             tdke_j = ""
                         Else
-                            tdke_j = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr("company_zip"), cmn.cmnModule.TypeS.S), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr("company_zip"), cmn.cmnModule.TypeS.S), 4)
+                            tdke_j = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr("company_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr("company_zip"), cmn.cmnModule.TypeS.Str), 4)
                         End If
                         objCL.stringLT(tdke_j, wx + 5.4, wy + 4.15, 1 * 10, 1.2, 0.3)
                         objCL.stringLT(tdke_j, wx + 5.4, wy + 4.2 + 7.4, 1 * 10, 1.2, 0.3)
@@ -677,21 +677,21 @@ Public Class Cpt_A5_laser_collect_brabevik
                         '依頼主住所１−２
                         '2020/07/07 st ////////////////////////////
                         '依頼主住所他
-                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("company_add1"), cmn.cmnModule.TypeS.S) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr("company_add2"), cmn.cmnModule.TypeS.S)
+                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("company_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr("company_add2"), cmn.cmnModule.TypeS.Str)
                         objCL.stringLT(tdke_j, wx + 1.9, wy + 4.45, 1 * 10, 5, 0.6)
                         objCL.stringLT(tdke_j, wx + 1.9, wy + 4.5 + 7.4, 1 * 10, 7, 0.6)
                         objCL.stringLT(tdke_j, wx + 1.9 + 10, wy + 4.5 + 7.4, 1 * 10, 6, 0.5)
                         '2020/07/07 ed ////////////////////////////
 
                         '依頼主会社名様方
-                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("company_name"), cmn.cmnModule.TypeS.S)
+                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("company_name"), cmn.cmnModule.TypeS.Str)
 
                         objCL.stringLT(tdke_j, wx + 1.9, wy + 5.05, 1 * 10, 5, 0.3)
                         objCL.stringLT(tdke_j, wx + 1.9, wy + 5.1 + 7.4, 1 * 10, 7, 0.3)
                         objCL.stringLT(tdke_j, wx + 1.9 + 10, wy + 5.01 + 7.4, 1 * 10, 6, 0.3)
 
                         '依頼主氏名
-                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("daihyo_name"), cmn.cmnModule.TypeS.S) & " "
+                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("daihyo_name"), cmn.cmnModule.TypeS.Str) & " "
 
                         objCL.stringLT(tdke_j, wx + 1.9, wy + 5.35, 1 * 10, 5, 0.3)
                         objCL.stringLT(tdke_j, wx + 1.9, wy + 5.4 + 7.4, 1 * 10, 7, 0.3)
@@ -701,37 +701,37 @@ Public Class Cpt_A5_laser_collect_brabevik
 
             Else
                 '依頼主情報
-                objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("irai_tel"), cmn.cmnModule.TypeS.S), wx + 1.9, wy + 4.15, 1 * 10, 2.2, 0.3)
-                objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("irai_tel"), cmn.cmnModule.TypeS.S), wx + 1.9, wy + 4.2 + 7.4, 1 * 10, 2.2, 0.3)
+                objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("irai_tel"), cmn.cmnModule.TypeS.Str), wx + 1.9, wy + 4.15, 1 * 10, 2.2, 0.3)
+                objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("irai_tel"), cmn.cmnModule.TypeS.Str), wx + 1.9, wy + 4.2 + 7.4, 1 * 10, 2.2, 0.3)
 
-                objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("irai_tel"), cmn.cmnModule.TypeS.S), wx + 1.9 + 10, wy + 4.2 + 7.4, 1 * 10, 2.2, 0.3)
+                objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("irai_tel"), cmn.cmnModule.TypeS.Str), wx + 1.9 + 10, wy + 4.2 + 7.4, 1 * 10, 2.2, 0.3)
 
 
                 '2008/11/14 ADD START ---------------------------------------------
-                If cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.S) = "" Then
+                If cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                     tdke_j = ""
                 Else
-                    tdke_j = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.S), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.S), 4)
+                    tdke_j = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
                 End If
                 objCL.stringLT(tdke_j, wx + 5.4, wy + 4.15, 1 * 10, 1.2, 0.3)
                 objCL.stringLT(tdke_j, wx + 5.4, wy + 4.2 + 7.4, 1 * 10, 1.2, 0.3)
                 objCL.stringLT(tdke_j, wx + 5.4 + 9, wy + 4.2 + 7.4, 1 * 10, 1.2, 0.3)
 
                 '依頼主住所１−２
-                tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_add1"), cmn.cmnModule.TypeS.S) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr("irai_add2"), cmn.cmnModule.TypeS.S)
+                tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr("irai_add2"), cmn.cmnModule.TypeS.Str)
                 objCL.stringLT(tdke_j, wx + 1.9, wy + 4.45, 1 * 10, 5, 0.6)
                 objCL.stringLT(tdke_j, wx + 1.9, wy + 4.5 + 7.4, 1 * 10, 7, 0.6)
                 objCL.stringLT(tdke_j, wx + 1.9 + 10, wy + 4.5 + 7.4, 1 * 10, 6, 0.5)
 
                 '依頼主会社名様方
-                tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_name2"), cmn.cmnModule.TypeS.S)
+                tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_name2"), cmn.cmnModule.TypeS.Str)
                 objCL.stringLT(tdke_j, wx + 1.9, wy + 5.05, 1 * 10, 5, 0.3)
                 objCL.stringLT(tdke_j, wx + 1.9, wy + 5.1 + 7.4, 1 * 10, 7, 0.3)
                 objCL.stringLT(tdke_j, wx + 1.9 + 10, wy + 5.01 + 7.4, 1 * 10, 6, 0.3)
 
                 '依頼主氏名
-                tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_name"), cmn.cmnModule.TypeS.S) + " "
-                Select Case cmn.cmnModule.BlankCheckValue(dr("irai_keisyo"), cmn.cmnModule.TypeS.S)
+                tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_name"), cmn.cmnModule.TypeS.Str) + " "
+                Select Case cmn.cmnModule.BlankCheckValue(dr("irai_keisyo"), cmn.cmnModule.TypeS.Str)
                     Case "001"
                         tdke_j = tdke_j & "様"
                     Case "002"
@@ -754,14 +754,14 @@ Public Class Cpt_A5_laser_collect_brabevik
             If dr("print_flg1").ToString = "1" Then
                 ' The text is the name, then ×quantity unless the quantity is 0, then (weightKg)
                 ' unless the weight is 0.
-                If cmn.cmnModule.BlankCheckValue(dr("syohin1_juryo"), cmn.cmnModule.TypeS.D) = 0 Then
-                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name1"), cmn.cmnModule.TypeS.S) & _
-                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.D) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.D)).ToString), cmn.cmnModule.TypeS.S)
+                If cmn.cmnModule.BlankCheckValue(dr("syohin1_juryo"), cmn.cmnModule.TypeS.Num) = 0 Then
+                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name1"), cmn.cmnModule.TypeS.Str) & _
+                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.Num) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.Num)).ToString), cmn.cmnModule.TypeS.Str)
                 Else
-                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name1"), cmn.cmnModule.TypeS.S) & _
-                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.D) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.D)).ToString) & _
+                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name1"), cmn.cmnModule.TypeS.Str) & _
+                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.Num) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.Num)).ToString) & _
                                                            "(" & _
-                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("syohin1_juryo"), cmn.cmnModule.TypeS.D) = 0, "", (cmn.cmnModule.BlankCheckValue(dr("syohin1_juryo"), cmn.cmnModule.TypeS.D)).ToString) & "Kg)", cmn.cmnModule.TypeS.S)
+                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("syohin1_juryo"), cmn.cmnModule.TypeS.Num) = 0, "", (cmn.cmnModule.BlankCheckValue(dr("syohin1_juryo"), cmn.cmnModule.TypeS.Num)).ToString) & "Kg)", cmn.cmnModule.TypeS.Str)
                 End If
                 objCL.stringLT(tdke_j, wx + 1.9, wy + 5.7, 1 * 10, 4, 0.45)
 
@@ -773,14 +773,14 @@ Public Class Cpt_A5_laser_collect_brabevik
 
             tdke_j = ""
             If dr("print_flg2").ToString = "1" Then
-                If cmn.cmnModule.BlankCheckValue(dr("syohin2_juryo"), cmn.cmnModule.TypeS.D) = 0 Then
-                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name2"), cmn.cmnModule.TypeS.S) & _
-                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.D) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.D)).ToString), cmn.cmnModule.TypeS.S)
+                If cmn.cmnModule.BlankCheckValue(dr("syohin2_juryo"), cmn.cmnModule.TypeS.Num) = 0 Then
+                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name2"), cmn.cmnModule.TypeS.Str) & _
+                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.Num) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.Num)).ToString), cmn.cmnModule.TypeS.Str)
                 Else
-                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name2"), cmn.cmnModule.TypeS.S) & _
-                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.D) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.D)).ToString) & _
+                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name2"), cmn.cmnModule.TypeS.Str) & _
+                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.Num) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.Num)).ToString) & _
                                                            "(" & _
-                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("syohin2_juryo"), cmn.cmnModule.TypeS.D) = 0, "", (cmn.cmnModule.BlankCheckValue(dr("syohin2_juryo"), cmn.cmnModule.TypeS.D)).ToString) & "Kg)", cmn.cmnModule.TypeS.S)
+                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("syohin2_juryo"), cmn.cmnModule.TypeS.Num) = 0, "", (cmn.cmnModule.BlankCheckValue(dr("syohin2_juryo"), cmn.cmnModule.TypeS.Num)).ToString) & "Kg)", cmn.cmnModule.TypeS.Str)
                 End If
                 objCL.stringLT(tdke_j, wx + 1.9, wy + 6.1, 1 * 10, 4, 0.45)
 
@@ -791,15 +791,15 @@ Public Class Cpt_A5_laser_collect_brabevik
 
             tdke_j = ""
             If dr("print_flg3").ToString = "1" Then
-                If cmn.cmnModule.BlankCheckValue(dr("syohin3_juryo"), cmn.cmnModule.TypeS.D) = 0 Then
-                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name3"), cmn.cmnModule.TypeS.S) & _
-                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.D) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.D)).ToString), cmn.cmnModule.TypeS.S)
+                If cmn.cmnModule.BlankCheckValue(dr("syohin3_juryo"), cmn.cmnModule.TypeS.Num) = 0 Then
+                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name3"), cmn.cmnModule.TypeS.Str) & _
+                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.Num) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.Num)).ToString), cmn.cmnModule.TypeS.Str)
                 Else
 
-                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name3"), cmn.cmnModule.TypeS.S) & _
-                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.D) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.D)).ToString) & _
+                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name3"), cmn.cmnModule.TypeS.Str) & _
+                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.Num) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.Num)).ToString) & _
                                                            "(" & _
-                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("syohin3_juryo"), cmn.cmnModule.TypeS.D) = 0, "", (cmn.cmnModule.BlankCheckValue(dr("syohin3_juryo"), cmn.cmnModule.TypeS.D)).ToString) & "Kg)", cmn.cmnModule.TypeS.S)
+                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("syohin3_juryo"), cmn.cmnModule.TypeS.Num) = 0, "", (cmn.cmnModule.BlankCheckValue(dr("syohin3_juryo"), cmn.cmnModule.TypeS.Num)).ToString) & "Kg)", cmn.cmnModule.TypeS.Str)
                 End If
 
                 objCL.stringLT(tdke_j, wx + 1.9, wy + 6.5, 1 * 10, 4, 0.45)
@@ -813,21 +813,21 @@ Public Class Cpt_A5_laser_collect_brabevik
             ' On this half, tekiyo and nosi print only on the main label, not on the two copies.
             If dr("tekiyo_print_kbn").ToString = "1" Then
 
-                tdke_j = cmn.cmnModule.BlankCheckValue(dr("tekiyo"), cmn.cmnModule.TypeS.S)
+                tdke_j = cmn.cmnModule.BlankCheckValue(dr("tekiyo"), cmn.cmnModule.TypeS.Str)
 
                 objCL.stringLT(tdke_j, wx + 1.9, wy + 6.95, 1 * 10, 2.6, 0.6)
             End If
 
             tdke_j = ""
             If dr("nosi_print_kbn").ToString = "1" Then
-                tdke_j = cmn.cmnModule.BlankCheckValue(dr("nosi"), cmn.cmnModule.TypeS.S)
+                tdke_j = cmn.cmnModule.BlankCheckValue(dr("nosi"), cmn.cmnModule.TypeS.Str)
 
                 objCL.stringLT(tdke_j, wx + 1.9, wy + 7.55, 1 * 10, 2.6, 0.3)
             End If
 
 
             '問い合わせ番号
-            Dim ls_toiawase As String = cmn.cmnModule.BlankCheckValue(dr("toiawase"), cmn.cmnModule.TypeS.S)
+            Dim ls_toiawase As String = cmn.cmnModule.BlankCheckValue(dr("toiawase"), cmn.cmnModule.TypeS.Str)
             ' A non-blank toiawase must be at least 12 characters long, because it prints in 4-4-4
             ' groups. For example, "111111111111" prints as "1111-1111-1111".
             If ls_toiawase <> "" Then
@@ -856,13 +856,13 @@ Public Class Cpt_A5_laser_collect_brabevik
 
                 ' PadLeft(4) keeps Substring(2, 2) from throwing on short values: a four-digit
                 ' year gives its last two digits, and "5" gives " 5".
-                objCL.stringLT(cmn.cmnModule.BlankCheckValue(dr("ukedt_yy"), cmn.cmnModule.TypeS.S).ToString.PadLeft(4, " ").Substring(2, 2), wx + 9.1, wy + 1.7, 0.8 * 10, 0.4, 0.3)
-                objCL.stringLT(cmn.cmnModule.BlankCheckValue(dr("ukedt_mm"), cmn.cmnModule.TypeS.S).ToString.PadLeft(2, " "), wx + 9.8, wy + 1.7, 0.8 * 10, 0.4, 0.3)
-                objCL.stringLT(cmn.cmnModule.BlankCheckValue(dr("ukedt_dd"), cmn.cmnModule.TypeS.S).ToString.PadLeft(2, " "), wx + 10.3, wy + 1.7, 0.8 * 10, 0.4, 0.3)
+                objCL.stringLT(cmn.cmnModule.BlankCheckValue(dr("ukedt_yy"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(4, " ").Substring(2, 2), wx + 9.1, wy + 1.7, 0.8 * 10, 0.4, 0.3)
+                objCL.stringLT(cmn.cmnModule.BlankCheckValue(dr("ukedt_mm"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(2, " "), wx + 9.8, wy + 1.7, 0.8 * 10, 0.4, 0.3)
+                objCL.stringLT(cmn.cmnModule.BlankCheckValue(dr("ukedt_dd"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(2, " "), wx + 10.3, wy + 1.7, 0.8 * 10, 0.4, 0.3)
 
-                objCL.stringLT(cmn.cmnModule.BlankCheckValue(dr("ukedt_yy"), cmn.cmnModule.TypeS.S).ToString.PadLeft(4, " ").Substring(2, 2), wx + 9.1, wy + 1.7 + 7.9, 0.8 * 10, 0.4, 0.3)
-                objCL.stringLT(cmn.cmnModule.BlankCheckValue(dr("ukedt_mm"), cmn.cmnModule.TypeS.S).ToString.PadLeft(2, " "), wx + 9.8, wy + 1.7 + 7.9, 0.8 * 10, 0.4, 0.3)
-                objCL.stringLT(cmn.cmnModule.BlankCheckValue(dr("ukedt_dd"), cmn.cmnModule.TypeS.S).ToString.PadLeft(2, " "), wx + 10.3, wy + 1.7 + 7.9, 0.8 * 10, 0.4, 0.3)
+                objCL.stringLT(cmn.cmnModule.BlankCheckValue(dr("ukedt_yy"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(4, " ").Substring(2, 2), wx + 9.1, wy + 1.7 + 7.9, 0.8 * 10, 0.4, 0.3)
+                objCL.stringLT(cmn.cmnModule.BlankCheckValue(dr("ukedt_mm"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(2, " "), wx + 9.8, wy + 1.7 + 7.9, 0.8 * 10, 0.4, 0.3)
+                objCL.stringLT(cmn.cmnModule.BlankCheckValue(dr("ukedt_dd"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(2, " "), wx + 10.3, wy + 1.7 + 7.9, 0.8 * 10, 0.4, 0.3)
 
             End If
 
@@ -949,7 +949,7 @@ Public Class Cpt_A5_laser_collect_brabevik
             '出荷店
             tdke_j = ""
             ' The lcd text is drawn twice, on the label and on the lower copy.
-            tdke_j = cmn.cmnModule.BlankCheckValue(dr("lcd"), cmn.cmnModule.TypeS.S)
+            tdke_j = cmn.cmnModule.BlankCheckValue(dr("lcd"), cmn.cmnModule.TypeS.Str)
             objCL.stringLT(tdke_j, wx + 2.7, wy + 8.2, 0.7 * 10, 1, 0.3)
             objCL.stringLT(tdke_j, wx + 9.9, wy + 8.43 + 5.2, 0.7 * 10, 1, 0.3)
 
@@ -967,15 +967,15 @@ Public Class Cpt_A5_laser_collect_brabevik
             '得意先情報
 
             'お届け先電話番号
-            objCL.stringLC("TEL." + cmn.cmnModule.BlankCheckValue(dr("todoke_tel"), cmn.cmnModule.TypeS.S), wx + 11.4, wy + 0.7, 1.2 * 10, 6.5, 0.5)
+            objCL.stringLC("TEL." + cmn.cmnModule.BlankCheckValue(dr("todoke_tel"), cmn.cmnModule.TypeS.Str), wx + 11.4, wy + 0.7, 1.2 * 10, 6.5, 0.5)
 
             '2008/11/14 ADD START ------------------------------
             '届け先郵便番号表記
             tdke_j = ""
-            If cmn.cmnModule.BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.S) = "" Then
+            If cmn.cmnModule.BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                 tdke_j = ""
             Else
-                tdke_j = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.S), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.S), 4)
+                tdke_j = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr("todoke_zip"), cmn.cmnModule.TypeS.Str), 4)
             End If
             objCL.stringLC(tdke_j, wx + 11.4, wy + 1.1, 1.2 * 10, 6.5, 0.5)
 
@@ -983,20 +983,20 @@ Public Class Cpt_A5_laser_collect_brabevik
 
             'お届け先住所１−２
             tdke_j = ""
-            tdke_j = cmn.cmnModule.BlankCheckValue(dr("todoke_add1"), cmn.cmnModule.TypeS.S) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr("todoke_add2"), cmn.cmnModule.TypeS.S)
+            tdke_j = cmn.cmnModule.BlankCheckValue(dr("todoke_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr("todoke_add2"), cmn.cmnModule.TypeS.Str)
             objCL.stringLT(tdke_j, wx + 11.4, wy + 1.5, 1.2 * 10, 6.5, 1.6)
             '2020/07/07 ed /////////
 
 
             'お届け先会社名様方
             tdke_j = ""
-            tdke_j = cmn.cmnModule.BlankCheckValue(dr("todoke_name2"), cmn.cmnModule.TypeS.S)
+            tdke_j = cmn.cmnModule.BlankCheckValue(dr("todoke_name2"), cmn.cmnModule.TypeS.Str)
             objCL.stringLT(tdke_j, wx + 11.4, wy + 3.0, 1.1 * 10, 6.5, 0.5)
 
             'お届け先氏名
             tdke_j = ""
-            tdke_j = cmn.cmnModule.BlankCheckValue(dr("todoke_name"), cmn.cmnModule.TypeS.S) & " "
-            Select Case cmn.cmnModule.BlankCheckValue(dr("todoke_keisyo"), cmn.cmnModule.TypeS.S)
+            tdke_j = cmn.cmnModule.BlankCheckValue(dr("todoke_name"), cmn.cmnModule.TypeS.Str) & " "
+            Select Case cmn.cmnModule.BlankCheckValue(dr("todoke_keisyo"), cmn.cmnModule.TypeS.Str)
                 Case "001"
                     tdke_j = tdke_j & "様"
                 Case "002"
@@ -1020,29 +1020,29 @@ Public Class Cpt_A5_laser_collect_brabevik
                 Select Case dr("irai_print_kbn").ToString
 
                     Case "1"
-                        objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("irai_tel"), cmn.cmnModule.TypeS.S), wx + 11.9, wy + 4.05, 1.1 * 10, 2.2, 0.5)
+                        objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("irai_tel"), cmn.cmnModule.TypeS.Str), wx + 11.9, wy + 4.05, 1.1 * 10, 2.2, 0.5)
 
 
                         '2008/11/14 ADD START ---------------------------------------------
-                        If cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.S) = "" Then
+                        If cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                             tdke_j = ""
                         Else
-                            tdke_j = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.S), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.S), 4)
+                            tdke_j = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
                         End If
                         objCL.stringLT(tdke_j, wx + 15.6, wy + 4.05, 1.1 * 10, 1.2, 0.5)
                         '2008/11/14 ADD END -----------------------------------------------
 
                         '依頼主住所１−２
-                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_add1"), cmn.cmnModule.TypeS.S) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr("irai_add2"), cmn.cmnModule.TypeS.S)
+                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr("irai_add2"), cmn.cmnModule.TypeS.Str)
                         objCL.stringLT(tdke_j, wx + 11.9, wy + 4.35, 1.1 * 10, 6, 0.7)
 
                         '依頼主会社名様方
-                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_name2"), cmn.cmnModule.TypeS.S)
+                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_name2"), cmn.cmnModule.TypeS.Str)
                         objCL.stringLT(tdke_j, wx + 11.9, wy + 5.04, 1.1 * 10, 6, 0.4)
 
                         '依頼主氏名
-                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_name"), cmn.cmnModule.TypeS.S) & " "
-                        Select Case cmn.cmnModule.BlankCheckValue(dr("irai_keisyo"), cmn.cmnModule.TypeS.S)
+                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_name"), cmn.cmnModule.TypeS.Str) & " "
+                        Select Case cmn.cmnModule.BlankCheckValue(dr("irai_keisyo"), cmn.cmnModule.TypeS.Str)
                             Case "001"
                                 tdke_j = tdke_j & "様"
                             Case "002"
@@ -1058,54 +1058,54 @@ Public Class Cpt_A5_laser_collect_brabevik
                     Case "2"
 
                         '発行店情報
-                        objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("company_tel"), cmn.cmnModule.TypeS.S), wx + 11.9, wy + 4.05, 1.1 * 10, 2.2, 0.5)
+                        objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("company_tel"), cmn.cmnModule.TypeS.Str), wx + 11.9, wy + 4.05, 1.1 * 10, 2.2, 0.5)
 
                         '2008/11/14 ADD START ---------------------------------------------
-                        If cmn.cmnModule.BlankCheckValue(dr("company_zip"), cmn.cmnModule.TypeS.S) = "" Then
+                        If cmn.cmnModule.BlankCheckValue(dr("company_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                             tdke_j = ""
                         Else
-                            tdke_j = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr("company_zip"), cmn.cmnModule.TypeS.S), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr("company_zip"), cmn.cmnModule.TypeS.S), 4)
+                            tdke_j = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr("company_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr("company_zip"), cmn.cmnModule.TypeS.Str), 4)
                         End If
                         objCL.stringLT(tdke_j, wx + 15.6, wy + 4.05, 1.1 * 10, 1.2, 0.5)
                         '2008/11/14 ADD END -----------------------------------------------
 
                         '依頼主住所１−２
-                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("company_add1"), cmn.cmnModule.TypeS.S) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr("company_add2"), cmn.cmnModule.TypeS.S)
+                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("company_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr("company_add2"), cmn.cmnModule.TypeS.Str)
                         objCL.stringLT(tdke_j, wx + 11.9, wy + 4.35, 1.1 * 10, 6, 0.7)
 
                         '依頼主会社名様方
-                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("company_name"), cmn.cmnModule.TypeS.S)
+                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("company_name"), cmn.cmnModule.TypeS.Str)
                         objCL.stringLT(tdke_j, wx + 11.9, wy + 5.04, 1.1 * 10, 6, 0.4)
 
                         '依頼主氏名
-                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("daihyo_name"), cmn.cmnModule.TypeS.S) & " "
+                        tdke_j = cmn.cmnModule.BlankCheckValue(dr("daihyo_name"), cmn.cmnModule.TypeS.Str) & " "
                         objCL.stringLT(tdke_j, wx + 11.9, wy + 5.43, 1.1 * 10, 6, 0.4)
 
                 End Select
             Else
                 '依頼主情報
-                objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("irai_tel"), cmn.cmnModule.TypeS.S), wx + 11.9, wy + 4.05, 1.1 * 10, 2.2, 0.5)
+                objCL.stringLT("TEL." + cmn.cmnModule.BlankCheckValue(dr("irai_tel"), cmn.cmnModule.TypeS.Str), wx + 11.9, wy + 4.05, 1.1 * 10, 2.2, 0.5)
 
                 '2008/11/14 ADD START ---------------------------------------------
-                If cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.S) = "" Then
+                If cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.Str) = "" Then
                     tdke_j = ""
                 Else
-                    tdke_j = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.S), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.S), 4)
+                    tdke_j = "〒" & Mid(cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) & "-" & Mid(cmn.cmnModule.BlankCheckValue(dr("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
                 End If
                 objCL.stringLT(tdke_j, wx + 15.6, wy + 4.05, 1.1 * 10, 1.2, 0.5)
                 '2008/11/14 ADD END -----------------------------------------------
 
                 '依頼主住所１−２
-                tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_add1"), cmn.cmnModule.TypeS.S) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr("irai_add2"), cmn.cmnModule.TypeS.S)
+                tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_add1"), cmn.cmnModule.TypeS.Str) + vbCrLf + cmn.cmnModule.BlankCheckValue(dr("irai_add2"), cmn.cmnModule.TypeS.Str)
                 objCL.stringLT(tdke_j, wx + 11.9, wy + 4.35, 1.1 * 10, 6, 0.7)
 
                 '依頼主会社名様方
-                tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_name2"), cmn.cmnModule.TypeS.S)
+                tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_name2"), cmn.cmnModule.TypeS.Str)
                 objCL.stringLT(tdke_j, wx + 11.9, wy + 5.04, 1.1 * 10, 6, 0.4)
 
                 '依頼主氏名
-                tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_name"), cmn.cmnModule.TypeS.S) + " "
-                Select Case cmn.cmnModule.BlankCheckValue(dr("irai_keisyo"), cmn.cmnModule.TypeS.S)
+                tdke_j = cmn.cmnModule.BlankCheckValue(dr("irai_name"), cmn.cmnModule.TypeS.Str) + " "
+                Select Case cmn.cmnModule.BlankCheckValue(dr("irai_keisyo"), cmn.cmnModule.TypeS.Str)
                     Case "001"
                         tdke_j = tdke_j & "様"
                     Case "002"
@@ -1122,14 +1122,14 @@ Public Class Cpt_A5_laser_collect_brabevik
 
             tdke_j = ""
             If dr("print_flg1").ToString = "1" Then
-                If cmn.cmnModule.BlankCheckValue(dr("syohin1_juryo"), cmn.cmnModule.TypeS.D) = 0 Then
-                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name1"), cmn.cmnModule.TypeS.S) & _
-                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.D) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.D)).ToString), cmn.cmnModule.TypeS.S)
+                If cmn.cmnModule.BlankCheckValue(dr("syohin1_juryo"), cmn.cmnModule.TypeS.Num) = 0 Then
+                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name1"), cmn.cmnModule.TypeS.Str) & _
+                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.Num) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.Num)).ToString), cmn.cmnModule.TypeS.Str)
                 Else
-                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name1"), cmn.cmnModule.TypeS.S) & _
-                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.D) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.D)).ToString) & _
+                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name1"), cmn.cmnModule.TypeS.Str) & _
+                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.Num) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su1"), cmn.cmnModule.TypeS.Num)).ToString) & _
                                                            "(" & _
-                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("syohin1_juryo"), cmn.cmnModule.TypeS.D) = 0, "", (cmn.cmnModule.BlankCheckValue(dr("syohin1_juryo"), cmn.cmnModule.TypeS.D)).ToString) & "Kg)", cmn.cmnModule.TypeS.S)
+                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("syohin1_juryo"), cmn.cmnModule.TypeS.Num) = 0, "", (cmn.cmnModule.BlankCheckValue(dr("syohin1_juryo"), cmn.cmnModule.TypeS.Num)).ToString) & "Kg)", cmn.cmnModule.TypeS.Str)
                 End If
 
                 objCL.stringLT(tdke_j, wx + 11.9, wy + 5.8, 0.8 * 10, 5.6, 0.25)
@@ -1137,14 +1137,14 @@ Public Class Cpt_A5_laser_collect_brabevik
 
             tdke_j = ""
             If dr("print_flg2").ToString = "1" Then
-                If cmn.cmnModule.BlankCheckValue(dr("syohin2_juryo"), cmn.cmnModule.TypeS.D) = 0 Then
-                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name2"), cmn.cmnModule.TypeS.S) & _
-                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.D) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.D)).ToString), cmn.cmnModule.TypeS.S)
+                If cmn.cmnModule.BlankCheckValue(dr("syohin2_juryo"), cmn.cmnModule.TypeS.Num) = 0 Then
+                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name2"), cmn.cmnModule.TypeS.Str) & _
+                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.Num) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.Num)).ToString), cmn.cmnModule.TypeS.Str)
                 Else
-                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name2"), cmn.cmnModule.TypeS.S) & _
-                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.D) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.D)).ToString) & _
+                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name2"), cmn.cmnModule.TypeS.Str) & _
+                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.Num) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su2"), cmn.cmnModule.TypeS.Num)).ToString) & _
                                                            "(" & _
-                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("syohin2_juryo"), cmn.cmnModule.TypeS.D) = 0, "", (cmn.cmnModule.BlankCheckValue(dr("syohin2_juryo"), cmn.cmnModule.TypeS.D)).ToString) & "Kg)", cmn.cmnModule.TypeS.S)
+                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("syohin2_juryo"), cmn.cmnModule.TypeS.Num) = 0, "", (cmn.cmnModule.BlankCheckValue(dr("syohin2_juryo"), cmn.cmnModule.TypeS.Num)).ToString) & "Kg)", cmn.cmnModule.TypeS.Str)
                 End If
 
 
@@ -1155,15 +1155,15 @@ Public Class Cpt_A5_laser_collect_brabevik
 
             tdke_j = ""
             If dr("print_flg3").ToString = "1" Then
-                If cmn.cmnModule.BlankCheckValue(dr("syohin3_juryo"), cmn.cmnModule.TypeS.D) = 0 Then
-                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name3"), cmn.cmnModule.TypeS.S) & _
-                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.D) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.D)).ToString), cmn.cmnModule.TypeS.S)
+                If cmn.cmnModule.BlankCheckValue(dr("syohin3_juryo"), cmn.cmnModule.TypeS.Num) = 0 Then
+                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name3"), cmn.cmnModule.TypeS.Str) & _
+                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.Num) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.Num)).ToString), cmn.cmnModule.TypeS.Str)
                 Else
 
-                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name3"), cmn.cmnModule.TypeS.S) & _
-                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.D) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.D)).ToString) & _
+                    tdke_j = cmn.cmnModule.BlankCheckValue(cmn.cmnModule.BlankCheckValue(dr("syohin_name3"), cmn.cmnModule.TypeS.Str) & _
+                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.Num) = 0, "", "×" & (cmn.cmnModule.BlankCheckValue(dr("Syohin_su3"), cmn.cmnModule.TypeS.Num)).ToString) & _
                                                            "(" & _
-                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("syohin3_juryo"), cmn.cmnModule.TypeS.D) = 0, "", (cmn.cmnModule.BlankCheckValue(dr("syohin3_juryo"), cmn.cmnModule.TypeS.D)).ToString) & "Kg)", cmn.cmnModule.TypeS.S)
+                                                           IIf(cmn.cmnModule.BlankCheckValue(dr("syohin3_juryo"), cmn.cmnModule.TypeS.Num) = 0, "", (cmn.cmnModule.BlankCheckValue(dr("syohin3_juryo"), cmn.cmnModule.TypeS.Num)).ToString) & "Kg)", cmn.cmnModule.TypeS.Str)
                 End If
 
                 objCL.stringLT(tdke_j, wx + 11.9, wy + 6.29, 0.8 * 10, 5.6, 0.25)
@@ -1173,14 +1173,14 @@ Public Class Cpt_A5_laser_collect_brabevik
             tdke_j = ""
             If dr("tekiyo_print_kbn").ToString = "1" Then
 
-                tdke_j = cmn.cmnModule.BlankCheckValue(dr("tekiyo"), cmn.cmnModule.TypeS.S)
+                tdke_j = cmn.cmnModule.BlankCheckValue(dr("tekiyo"), cmn.cmnModule.TypeS.Str)
 
                 objCL.stringLT(tdke_j, wx + 11.9, wy + 6.6, 0.8 * 10, 5.6, 0.3)
             End If
 
             tdke_j = ""
             If dr("nosi_print_kbn").ToString = "1" Then
-                tdke_j = cmn.cmnModule.BlankCheckValue(dr("nosi"), cmn.cmnModule.TypeS.S)
+                tdke_j = cmn.cmnModule.BlankCheckValue(dr("nosi"), cmn.cmnModule.TypeS.Str)
 
                 objCL.stringLT(tdke_j, wx + 11.9, wy + 6.9, 0.8 * 10, 5.6, 0.3)
 
@@ -1209,9 +1209,9 @@ Public Class Cpt_A5_laser_collect_brabevik
             '取　
             If dr("ukedt_print_kbn").ToString = "1" Then
 
-                objCL.stringLT(cmn.cmnModule.BlankCheckValue(dr("ukedt_yy"), cmn.cmnModule.TypeS.S).ToString.PadLeft(4, " ").Substring(2, 2), wx + 18.1, wy + 0.6, 0.8 * 10, 0.4, 0.3)
-                objCL.stringLT(cmn.cmnModule.BlankCheckValue(dr("ukedt_mm"), cmn.cmnModule.TypeS.S).ToString.PadLeft(2, " "), wx + 18.8, wy + 0.6, 0.8 * 10, 0.4, 0.3)
-                objCL.stringLT(cmn.cmnModule.BlankCheckValue(dr("ukedt_dd"), cmn.cmnModule.TypeS.S).ToString.PadLeft(2, " "), wx + 19.35, wy + 0.6, 0.8 * 10, 0.4, 0.3)
+                objCL.stringLT(cmn.cmnModule.BlankCheckValue(dr("ukedt_yy"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(4, " ").Substring(2, 2), wx + 18.1, wy + 0.6, 0.8 * 10, 0.4, 0.3)
+                objCL.stringLT(cmn.cmnModule.BlankCheckValue(dr("ukedt_mm"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(2, " "), wx + 18.8, wy + 0.6, 0.8 * 10, 0.4, 0.3)
+                objCL.stringLT(cmn.cmnModule.BlankCheckValue(dr("ukedt_dd"), cmn.cmnModule.TypeS.Str).ToString.PadLeft(2, " "), wx + 19.35, wy + 0.6, 0.8 * 10, 0.4, 0.3)
             End If
             If dr("haitatu_print_kbn").ToString = "1" AndAlso dr("kibo_dt").ToString <> Nothing Then
                 '配達予定
@@ -1273,7 +1273,7 @@ Public Class Cpt_A5_laser_collect_brabevik
 
             '出荷店
             tdke_j = ""
-            tdke_j = cmn.cmnModule.BlankCheckValue(dr("lcd"), cmn.cmnModule.TypeS.S)
+            tdke_j = cmn.cmnModule.BlankCheckValue(dr("lcd"), cmn.cmnModule.TypeS.Str)
             objCL.stringLT(tdke_j, wx + 12.7, wy + 7.55, 0.7 * 10, 1, 0.3)
 
 

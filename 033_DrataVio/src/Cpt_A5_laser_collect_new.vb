@@ -369,7 +369,7 @@ Public Class Cpt_A5_laser_collect_new
             'シール貼付先バーコード＆住所行
             '----------- 左１ --------------------------------------
             Dim siwake_cd As String
-            If BlankCheckValue(tmp_row.Item("siwake_cd").ToString, TypeS.String) = "" Then
+            If BlankCheckValue(tmp_row.Item("siwake_cd").ToString, TypeS.Str) = "" Then
                 siwake_cd = ""
             Else
                 ' siwake_cd must be at least 7 characters long; characters 2 to 7 are kept.
@@ -418,16 +418,16 @@ Public Class Cpt_A5_laser_collect_new
             sql = ""
             ' The same recipient value is drawn in three places on the form, using the offsets
             ' +7.9 down and +9.8 across from the first position.
-            list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("todoke_tel"), TypeS.String), x_left + 1.6, y_ue + 1.7, 11, 3.5, 0.5)
-            list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("todoke_tel"), TypeS.String), x_left + 1.6, y_ue + 1.7 + 7.9, 10, 3.5, 0.5)
-            list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("todoke_tel"), TypeS.String), x_left + 1.6 + 9.8, y_ue + 1.77 + 7.9, 9, 3.5, 0.5)
+            list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("todoke_tel"), TypeS.Str), x_left + 1.6, y_ue + 1.7, 11, 3.5, 0.5)
+            list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("todoke_tel"), TypeS.Str), x_left + 1.6, y_ue + 1.7 + 7.9, 10, 3.5, 0.5)
+            list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("todoke_tel"), TypeS.Str), x_left + 1.6 + 9.8, y_ue + 1.77 + 7.9, 9, 3.5, 0.5)
 
-            If BlankCheckValue(tmp_row.Item("todoke_zip"), TypeS.String) = "" Then
+            If BlankCheckValue(tmp_row.Item("todoke_zip"), TypeS.Str) = "" Then
                 sql = ""
             Else
                 ' The zip code is split after the third character, so "9999999" becomes
                 ' "〒999-9999". A blank zip prints nothing.
-                sql = "〒" & Mid(BlankCheckValue(tmp_row.Item("todoke_zip"), TypeS.String), 1, 3) & "-" & Mid(BlankCheckValue(tmp_row.Item("todoke_zip"), TypeS.String), 4)
+                sql = "〒" & Mid(BlankCheckValue(tmp_row.Item("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(tmp_row.Item("todoke_zip"), TypeS.Str), 4)
 
             End If
 
@@ -435,23 +435,23 @@ Public Class Cpt_A5_laser_collect_new
             list.stringLT(sql, x_left + 5.7, y_ue + 1.7 + 7.9, 10, 2, 0.5)
             list.stringLT(sql, x_left + 5.2 + 9.1, y_ue + 1.77 + 7.9, 9, 2, 0.5)
 
-            sql = BlankCheckValue(tmp_row.Item("todoke_add1"), TypeS.String) + vbNewLine + BlankCheckValue(tmp_row.Item("todoke_add2"), TypeS.String)
+            sql = BlankCheckValue(tmp_row.Item("todoke_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(tmp_row.Item("todoke_add2"), TypeS.Str)
 
             list.stringLT(sql, x_left + 1.6, y_ue + 2.1, 11, 5, 1)
             list.stringLT(sql, x_left + 1.6, y_ue + 2.1 + 7.9, 10, 7, 0.8)
             list.stringLT(sql, x_left + 1.6 + 9.8, y_ue + 2.1 + 7.9, 10, 4, 0.8)
 
-            sql = BlankCheckValue(tmp_row.Item("todoke_name2"), TypeS.String)
+            sql = BlankCheckValue(tmp_row.Item("todoke_name2"), TypeS.Str)
             '20190311文字数が５文字でも文字が切れてしまう事象の対応
             list.stringLT(sql, x_left + 1.6, y_ue + 3.1, 11, 5, 0.5)
             list.stringLT(sql, x_left + 1.6, y_ue + 2.9 + 7.9, 10, 7, 0.4)
             list.stringLT(sql, x_left + 1.6 + 9.8, y_ue + 2.9 + 7.9, 10, 5.5, 0.4)
 
-            sql = BlankCheckValue(tmp_row.Item("todoke_name"), TypeS.String) + " "
+            sql = BlankCheckValue(tmp_row.Item("todoke_name"), TypeS.Str) + " "
 
             ' "002" adds 御中 and "003" adds 先生. "001" and every other value, including blank, add
             ' 様.
-            Select Case BlankCheckValue(tmp_row.Item("todoke_keisyo"), TypeS.String)
+            Select Case BlankCheckValue(tmp_row.Item("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     sql = sql & "様"
                 Case "002"
@@ -477,14 +477,14 @@ Public Class Cpt_A5_laser_collect_new
                 Select Case tmp_row.Item("irai_print_kbn").ToString
                     Case "1"
 
-                        list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("irai_tel"), TypeS.String), x_left + 1.9, y_ue + 4.15, 10, 2.2, 0.3)
-                        list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("irai_tel"), TypeS.String), x_left + 1.9, y_ue + 4.2 + 7.4, 10, 2.2, 0.3)
-                        list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("irai_tel"), TypeS.String), x_left + 1.9 + 10, y_ue + 4.2 + 7.4, 10, 2.2, 0.3)
+                        list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("irai_tel"), TypeS.Str), x_left + 1.9, y_ue + 4.15, 10, 2.2, 0.3)
+                        list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("irai_tel"), TypeS.Str), x_left + 1.9, y_ue + 4.2 + 7.4, 10, 2.2, 0.3)
+                        list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("irai_tel"), TypeS.Str), x_left + 1.9 + 10, y_ue + 4.2 + 7.4, 10, 2.2, 0.3)
 
-                        If BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.String) = "" Then
+                        If BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.Str) = "" Then
                             sql = ""
                         Else
-                            sql = "〒" & Mid(BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.String), 1, 3) & "-" & Mid(BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.String), 4)
+                            sql = "〒" & Mid(BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.Str), 4)
 
                         End If
 
@@ -493,19 +493,19 @@ Public Class Cpt_A5_laser_collect_new
                         list.stringLT(sql, x_left + 5.4, y_ue + 4.2 + 7.4, 10, 1.2, 0.3)
                         list.stringLT(sql, x_left + 5.4 + 9, y_ue + 4.2 + 7.4, 10, 1.2, 0.3)
 
-                        sql = BlankCheckValue(tmp_row.Item("irai_add1"), TypeS.String) + vbNewLine + BlankCheckValue(tmp_row.Item("irai_add2"), TypeS.String)
+                        sql = BlankCheckValue(tmp_row.Item("irai_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(tmp_row.Item("irai_add2"), TypeS.Str)
 
                         list.stringLT(sql, x_left + 1.9, y_ue + 4.45, 10, 5, 0.6)
                         list.stringLT(sql, x_left + 1.9, y_ue + 4.5 + 7.4, 10, 7, 0.6)
                         list.stringLT(sql, x_left + 1.9 + 10, y_ue + 4.5 + 7.4, 10, 3 * 2, 0.5)
 
-                        sql = BlankCheckValue(tmp_row.Item("irai_name2"), TypeS.String)
+                        sql = BlankCheckValue(tmp_row.Item("irai_name2"), TypeS.Str)
                         list.stringLT(sql, x_left + 1.9, y_ue + 5.05, 10, 5, 0.3)
                         list.stringLT(sql, x_left + 1.9, y_ue + 5.1 + 7.4, 10, 7, 0.3)
                         list.stringLT(sql, x_left + 1.9 + 10, y_ue + 5.01 + 7.4, 10, 3 * 2, 0.3)
 
-                        sql = BlankCheckValue(tmp_row.Item("irai_name"), TypeS.String) + " "
-                        Select Case BlankCheckValue(tmp_row.Item("irai_keisyo"), TypeS.String)
+                        sql = BlankCheckValue(tmp_row.Item("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(tmp_row.Item("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 sql = sql & "様"
                             Case "002"
@@ -523,16 +523,16 @@ Public Class Cpt_A5_laser_collect_new
 
                     Case "2"
 
-                        list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("company_tel"), TypeS.String), x_left + 1.9, y_ue + 4.15, 10, 2.2, 0.3)
-                        list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("company_tel"), TypeS.String), x_left + 1.9, y_ue + 4.2 + 7.4, 10, 2.2, 0.3)
-                        list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("company_tel"), TypeS.String), x_left + 1.9 + 10, y_ue + 4.2 + 7.4, 10, 2.2, 0.3)
+                        list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("company_tel"), TypeS.Str), x_left + 1.9, y_ue + 4.15, 10, 2.2, 0.3)
+                        list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("company_tel"), TypeS.Str), x_left + 1.9, y_ue + 4.2 + 7.4, 10, 2.2, 0.3)
+                        list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("company_tel"), TypeS.Str), x_left + 1.9 + 10, y_ue + 4.2 + 7.4, 10, 2.2, 0.3)
 
 
-                        If BlankCheckValue(tmp_row.Item("company_zip"), TypeS.String) = "" Then
+                        If BlankCheckValue(tmp_row.Item("company_zip"), TypeS.Str) = "" Then
 
                             sql = ""
                         Else
-                            sql = "〒" & Mid(BlankCheckValue(tmp_row.Item("company_zip"), TypeS.String), 1, 3) & "-" & Mid(BlankCheckValue(tmp_row.Item("company_zip"), TypeS.String), 4)
+                            sql = "〒" & Mid(BlankCheckValue(tmp_row.Item("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(tmp_row.Item("company_zip"), TypeS.Str), 4)
 
                         End If
 
@@ -540,18 +540,18 @@ Public Class Cpt_A5_laser_collect_new
                         list.stringLT(sql, x_left + 5.4, y_ue + 4.2 + 7.4, 10, 1.2, 0.3)
                         list.stringLT(sql, x_left + 5.4 + 9, y_ue + 4.2 + 7.4, 10, 1.2, 0.3)
 
-                        sql = BlankCheckValue(tmp_row.Item("company_add1"), TypeS.String) + vbNewLine + BlankCheckValue(tmp_row.Item("company_add2"), TypeS.String)
+                        sql = BlankCheckValue(tmp_row.Item("company_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(tmp_row.Item("company_add2"), TypeS.Str)
 
                         list.stringLT(sql, x_left + 1.9, y_ue + 4.45, 10, 5, 0.6)
                         list.stringLT(sql, x_left + 1.9, y_ue + 4.5 + 7.4, 10, 7, 0.6)
                         list.stringLT(sql, x_left + 1.9 + 10, y_ue + 4.5 + 7.4, 10, 3 * 2, 0.5)
 
-                        sql = BlankCheckValue(tmp_row.Item("company_name"), TypeS.String)
+                        sql = BlankCheckValue(tmp_row.Item("company_name"), TypeS.Str)
                         list.stringLT(sql, x_left + 1.9, y_ue + 5.05, 10, 5, 0.3)
                         list.stringLT(sql, x_left + 1.9, y_ue + 5.1 + 7.4, 10, 7, 0.3)
                         list.stringLT(sql, x_left + 1.9 + 10, y_ue + 5.01 + 7.4, 10, 3 * 2, 0.3)
 
-                        sql = BlankCheckValue(tmp_row.Item("daihyo_name"), TypeS.String) + " "
+                        sql = BlankCheckValue(tmp_row.Item("daihyo_name"), TypeS.Str) + " "
                         list.stringLT(sql, x_left + 1.9, y_ue + 5.35, 10, 5, 0.3)
                         list.stringLT(sql, x_left + 1.9, y_ue + 5.4 + 7.4, 10, 7, 0.3)
                         list.stringLT(sql, x_left + 1.9 + 10, y_ue + 5.25 + 7.4, 10, 3 * 2, 0.3)
@@ -560,15 +560,15 @@ Public Class Cpt_A5_laser_collect_new
 
             Else
 
-                list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("irai_tel"), TypeS.String), x_left + 1.9, y_ue + 4.15, 10, 2.2, 0.3)
-                list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("irai_tel"), TypeS.String), x_left + 1.9, y_ue + 4.2 + 7.4, 10, 2.2, 0.3)
-                list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("irai_tel"), TypeS.String), x_left + 1.9 + 10, y_ue + 4.2 + 7.4, 10, 2.2, 0.3)
+                list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("irai_tel"), TypeS.Str), x_left + 1.9, y_ue + 4.15, 10, 2.2, 0.3)
+                list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("irai_tel"), TypeS.Str), x_left + 1.9, y_ue + 4.2 + 7.4, 10, 2.2, 0.3)
+                list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("irai_tel"), TypeS.Str), x_left + 1.9 + 10, y_ue + 4.2 + 7.4, 10, 2.2, 0.3)
 
-                If BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.String) = "" Then
+                If BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.Str) = "" Then
 
                     sql = ""
                 Else
-                    sql = "〒" & Mid(BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.String), 1, 3) & "-" & Mid(BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.String), 4)
+                    sql = "〒" & Mid(BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.Str), 4)
 
                 End If
 
@@ -576,19 +576,19 @@ Public Class Cpt_A5_laser_collect_new
                 list.stringLT(sql, x_left + 5.4, y_ue + 4.2 + 7.4, 10, 1.2, 0.3)
                 list.stringLT(sql, x_left + 5.4 + 9, y_ue + 4.2 + 7.4, 10, 1.2, 0.3)
 
-                sql = BlankCheckValue(tmp_row.Item("irai_add1"), TypeS.String) + vbNewLine + BlankCheckValue(tmp_row.Item("irai_add2"), TypeS.String)
+                sql = BlankCheckValue(tmp_row.Item("irai_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(tmp_row.Item("irai_add2"), TypeS.Str)
 
                 list.stringLT(sql, x_left + 1.9, y_ue + 4.45, 10, 5, 0.6)
                 list.stringLT(sql, x_left + 1.9, y_ue + 4.5 + 7.4, 10, 7, 0.6)
                 list.stringLT(sql, x_left + 1.9 + 10, y_ue + 4.5 + 7.4, 10, 3 * 2, 0.5)
 
-                sql = BlankCheckValue(tmp_row.Item("irai_name2"), TypeS.String)
+                sql = BlankCheckValue(tmp_row.Item("irai_name2"), TypeS.Str)
                 list.stringLT(sql, x_left + 1.9, y_ue + 5.05, 10, 5, 0.3)
                 list.stringLT(sql, x_left + 1.9, y_ue + 5.1 + 7.4, 10, 7, 0.3)
                 list.stringLT(sql, x_left + 1.9 + 10, y_ue + 5.01 + 7.4, 10, 3 * 2, 0.3)
 
-                sql = BlankCheckValue(tmp_row.Item("irai_name"), TypeS.String) + " "
-                Select Case BlankCheckValue(tmp_row.Item("irai_keisyo"), TypeS.String)
+                sql = BlankCheckValue(tmp_row.Item("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(tmp_row.Item("irai_keisyo"), TypeS.Str)
                     Case "001"
                         sql = sql & "様"
                     Case "002"
@@ -609,7 +609,7 @@ Public Class Cpt_A5_laser_collect_new
             sql = ""
             If tmp_row.Item("print_flg1").ToString = "1" Then
                 ' A quantity of 0 omits the suffix, so only a non-zero quantity yields "name × 3".
-                sql = BlankCheckValue(BlankCheckValue(tmp_row.Item("syohin_name1"), TypeS.String) & IIf(BlankCheckValue(tmp_row.Item("Syohin_su1"), TypeS.Long) = 0, "", " × " & BlankCheckValue(tmp_row.Item("Syohin_su1"), TypeS.Long).ToString), TypeS.String)
+                sql = BlankCheckValue(BlankCheckValue(tmp_row.Item("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(tmp_row.Item("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(tmp_row.Item("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
 
                 list.stringLT(sql, x_left + 1.9, y_ue + 5.7, 10, 4, 0.45)
                 list.stringLT(sql, x_left + 1.9, y_ue + 5.7 + 7.4, 8, 7, 0.2)
@@ -619,7 +619,7 @@ Public Class Cpt_A5_laser_collect_new
             '商品名２
             sql = ""
             If tmp_row.Item("print_flg2").ToString = "1" Then
-                sql = BlankCheckValue(BlankCheckValue(tmp_row.Item("syohin_name2"), TypeS.String) & IIf(BlankCheckValue(tmp_row.Item("Syohin_su2"), TypeS.Long) = 0, "", " × " & BlankCheckValue(tmp_row.Item("Syohin_su2"), TypeS.Long).ToString), TypeS.String)
+                sql = BlankCheckValue(BlankCheckValue(tmp_row.Item("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(tmp_row.Item("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(tmp_row.Item("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
 
                 list.stringLT(sql, x_left + 1.9, y_ue + 6.1, 10, 4, 0.45)
                 list.stringLT(sql, x_left + 1.9, y_ue + 5.9 + 7.4, 8, 7, 0.2)
@@ -630,7 +630,7 @@ Public Class Cpt_A5_laser_collect_new
             '商品名３
             sql = ""
             If tmp_row.Item("print_flg3").ToString = "1" Then
-                sql = BlankCheckValue(BlankCheckValue(tmp_row.Item("syohin_name3"), TypeS.String) & IIf(BlankCheckValue(tmp_row.Item("Syohin_su3"), TypeS.Long) = 0, "", " × " & BlankCheckValue(tmp_row.Item("Syohin_su3"), TypeS.Long).ToString), TypeS.String)
+                sql = BlankCheckValue(BlankCheckValue(tmp_row.Item("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(tmp_row.Item("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(tmp_row.Item("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
 
                 list.stringLT(sql, x_left + 1.9, y_ue + 6.5, 10, 4, 0.45)
                 list.stringLT(sql, x_left + 1.9, y_ue + 6.1 + 7.4, 8, 7, 0.2)
@@ -641,19 +641,19 @@ Public Class Cpt_A5_laser_collect_new
             '摘要/のしの印字
             sql = ""
             If tmp_row.Item("tekiyo_print_kbn").ToString = "1" Then
-                sql = BlankCheckValue(tmp_row.Item("tekiyo"), TypeS.String)
+                sql = BlankCheckValue(tmp_row.Item("tekiyo"), TypeS.Str)
                 list.stringLT(sql, x_left + 1.9, y_ue + 6.95, 10, 2.6, 0.2 * 3)
             End If
 
             sql = ""
             If tmp_row.Item("nosi_print_kbn").ToString = "1" Then
-                sql = BlankCheckValue(tmp_row.Item("nosi"), TypeS.String)
+                sql = BlankCheckValue(tmp_row.Item("nosi"), TypeS.Str)
                 list.stringLT(sql, x_left + 1.9, y_ue + 7.55, 10, 2.6, 0.3)
             End If
 
             '貴社管理番号バーコード
             Dim the_num As String
-            the_num = BlankCheckValue(tmp_row.Item("toiawase"), TypeS.String)
+            the_num = BlankCheckValue(tmp_row.Item("toiawase"), TypeS.Str)
             If the_num <> "" Then
                 ' toiawase must be at least 12 characters long, or Substring throws.
                 ' "111111111111" is printed as "1111-1111-1111".
@@ -681,14 +681,14 @@ Public Class Cpt_A5_laser_collect_new
             If tmp_row.Item("ukedt_print_kbn").ToString = "1" Then
                 ' The year is padded to 4 characters before its last two digits are taken, so a
                 ' short value yields spaces rather than an exception.
-                list.stringLT(BlankCheckValue(tmp_row.Item("ukedt_yy"), TypeS.String).ToString.PadLeft(4, " "c).Substring(2, 2), x_left + 9.1, y_ue + 1.7, 8, 0.4, 0.3)
-                list.stringLT(BlankCheckValue(tmp_row.Item("ukedt_mm"), TypeS.String).ToString.PadLeft(2, " "c), x_left + 9.8, y_ue + 1.7, 8, 0.4, 0.3)
-                list.stringLT(BlankCheckValue(tmp_row.Item("ukedt_dd"), TypeS.String).ToString.PadLeft(2, " "c), x_left + 10.3, y_ue + 1.7, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(tmp_row.Item("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), x_left + 9.1, y_ue + 1.7, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(tmp_row.Item("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), x_left + 9.8, y_ue + 1.7, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(tmp_row.Item("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), x_left + 10.3, y_ue + 1.7, 8, 0.4, 0.3)
 
 
-                list.stringLT(BlankCheckValue(tmp_row.Item("ukedt_yy"), TypeS.String).ToString.PadLeft(4, " "c).Substring(2, 2), x_left + 9.1, y_ue + 1.7 + 7.9, 8, 0.4, 0.3)
-                list.stringLT(BlankCheckValue(tmp_row.Item("ukedt_mm"), TypeS.String).ToString.PadLeft(2, " "c), x_left + 9.8, y_ue + 1.7 + 7.9, 8, 0.4, 0.3)
-                list.stringLT(BlankCheckValue(tmp_row.Item("ukedt_dd"), TypeS.String).ToString.PadLeft(2, " "c), x_left + 10.3, y_ue + 1.7 + 7.9, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(tmp_row.Item("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), x_left + 9.1, y_ue + 1.7 + 7.9, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(tmp_row.Item("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), x_left + 9.8, y_ue + 1.7 + 7.9, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(tmp_row.Item("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), x_left + 10.3, y_ue + 1.7 + 7.9, 8, 0.4, 0.3)
 
 
             End If
@@ -805,7 +805,7 @@ Public Class Cpt_A5_laser_collect_new
 
             '新ロケーションコード
             sql = ""
-            sql = BlankCheckValue(tmp_row.Item("lcd"), TypeS.String)
+            sql = BlankCheckValue(tmp_row.Item("lcd"), TypeS.Str)
             list.stringLT(sql, x_left + 2.7, y_ue + 8.2, 7, 1, 0.3)
             list.stringLT(sql, x_left + 9.9, y_ue + 8.43 + 5.2, 7, 1, 0.3)
 
@@ -817,28 +817,28 @@ Public Class Cpt_A5_laser_collect_new
             list.stringLT(hakoubi.Year.ToString().Substring(2, 2) + "年" + hakoubi.Month.ToString("00") + "月" + hakoubi.Day.ToString("00") + "日迄", x_left + 3.3, y_ue + 7.9, 7, 2.2, 0.4)
 
             '住所
-            list.stringLC("TEL." + BlankCheckValue(tmp_row.Item("todoke_tel"), TypeS.String), x_left + 11.5, y_ue + 0.7, 12, 6.5, 0.5)
+            list.stringLC("TEL." + BlankCheckValue(tmp_row.Item("todoke_tel"), TypeS.Str), x_left + 11.5, y_ue + 0.7, 12, 6.5, 0.5)
 
             sql = ""
-            If BlankCheckValue(tmp_row.Item("todoke_zip"), TypeS.String) = "" Then
+            If BlankCheckValue(tmp_row.Item("todoke_zip"), TypeS.Str) = "" Then
                 sql = ""
             Else
-                sql = "〒" & Mid(BlankCheckValue(tmp_row.Item("todoke_zip"), TypeS.String), 1, 3) & "-" & Mid(BlankCheckValue(tmp_row.Item("todoke_zip"), TypeS.String), 4)
+                sql = "〒" & Mid(BlankCheckValue(tmp_row.Item("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(tmp_row.Item("todoke_zip"), TypeS.Str), 4)
 
             End If
 
 
             list.stringLC(sql, x_left + 11.5, y_ue + 1.1, 12, 6.5, 0.5)
             sql = ""
-            sql = BlankCheckValue(tmp_row.Item("todoke_add1"), TypeS.String) + vbNewLine + BlankCheckValue(tmp_row.Item("todoke_add2"), TypeS.String)
+            sql = BlankCheckValue(tmp_row.Item("todoke_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(tmp_row.Item("todoke_add2"), TypeS.Str)
             list.stringLT(sql, x_left + 11.5, y_ue + 1.5, 12, 6.5, 1.6)
             sql = ""
-            sql = BlankCheckValue(tmp_row.Item("todoke_name2"), TypeS.String)
+            sql = BlankCheckValue(tmp_row.Item("todoke_name2"), TypeS.Str)
             list.stringLT(sql, x_left + 11.5, y_ue + 3, 11, 6.5, 0.5)
 
             sql = ""
-            sql = BlankCheckValue(tmp_row.Item("todoke_name"), TypeS.String) + " "
-            Select Case BlankCheckValue(tmp_row.Item("todoke_keisyo"), TypeS.String)
+            sql = BlankCheckValue(tmp_row.Item("todoke_name"), TypeS.Str) + " "
+            Select Case BlankCheckValue(tmp_row.Item("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     sql = sql & "様"
                 Case "002"
@@ -857,27 +857,27 @@ Public Class Cpt_A5_laser_collect_new
                 Select Case tmp_row.Item("irai_print_kbn").ToString
                     Case "1"
 
-                        list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("irai_tel"), TypeS.String), x_left + 11.9, y_ue + 4.05, 11, 2.2, 0.5)
+                        list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("irai_tel"), TypeS.Str), x_left + 11.9, y_ue + 4.05, 11, 2.2, 0.5)
 
-                        If BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.String) = "" Then
+                        If BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.Str) = "" Then
                             sql = ""
                         Else
-                            sql = "〒" & Mid(BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.String), 1, 3) & "-" & Mid(BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.String), 4)
+                            sql = "〒" & Mid(BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.Str), 4)
 
                         End If
 
 
                         list.stringLT(sql, x_left + 15.6, y_ue + 4.05, 11, 1.2, 0.5)
 
-                        sql = BlankCheckValue(tmp_row.Item("irai_add1"), TypeS.String) + vbNewLine + BlankCheckValue(tmp_row.Item("irai_add2"), TypeS.String)
+                        sql = BlankCheckValue(tmp_row.Item("irai_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(tmp_row.Item("irai_add2"), TypeS.Str)
 
                         list.stringLT(sql, x_left + 11.9, y_ue + 4.35, 11, 6, 0.7)
 
-                        sql = BlankCheckValue(tmp_row.Item("irai_name2"), TypeS.String)
+                        sql = BlankCheckValue(tmp_row.Item("irai_name2"), TypeS.Str)
                         list.stringLT(sql, x_left + 11.9, y_ue + 5.04, 11, 6, 0.4)
 
-                        sql = BlankCheckValue(tmp_row.Item("irai_name"), TypeS.String) + " "
-                        Select Case BlankCheckValue(tmp_row.Item("irai_keisyo"), TypeS.String)
+                        sql = BlankCheckValue(tmp_row.Item("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(tmp_row.Item("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 sql = sql & "様"
                             Case "002"
@@ -893,51 +893,51 @@ Public Class Cpt_A5_laser_collect_new
 
                     Case "2"
 
-                        list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("company_tel"), TypeS.String), x_left + 11.9, y_ue + 4.05, 11, 2.2, 0.5)
+                        list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("company_tel"), TypeS.Str), x_left + 11.9, y_ue + 4.05, 11, 2.2, 0.5)
 
-                        If BlankCheckValue(tmp_row.Item("company_zip"), TypeS.String) = "" Then
+                        If BlankCheckValue(tmp_row.Item("company_zip"), TypeS.Str) = "" Then
 
                             sql = ""
                         Else
-                            sql = "〒" & Mid(BlankCheckValue(tmp_row.Item("company_zip"), TypeS.String), 1, 3) & "-" & Mid(BlankCheckValue(tmp_row.Item("company_zip"), TypeS.String), 4)
+                            sql = "〒" & Mid(BlankCheckValue(tmp_row.Item("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(tmp_row.Item("company_zip"), TypeS.Str), 4)
 
                         End If
                         list.stringLT(sql, x_left + 15.6, y_ue + 4.05, 11, 1.2, 0.5)
 
-                        sql = BlankCheckValue(tmp_row.Item("company_add1"), TypeS.String) + vbNewLine + BlankCheckValue(tmp_row.Item("company_add2"), TypeS.String)
+                        sql = BlankCheckValue(tmp_row.Item("company_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(tmp_row.Item("company_add2"), TypeS.Str)
                         list.stringLT(sql, x_left + 11.9, y_ue + 4.35, 11, 6, 0.7)
 
-                        sql = BlankCheckValue(tmp_row.Item("company_name"), TypeS.String)
+                        sql = BlankCheckValue(tmp_row.Item("company_name"), TypeS.Str)
                         list.stringLT(sql, x_left + 11.9, y_ue + 5.04, 11, 6, 0.4)
 
-                        sql = BlankCheckValue(tmp_row.Item("daihyo_name"), TypeS.String) + " "
+                        sql = BlankCheckValue(tmp_row.Item("daihyo_name"), TypeS.Str) + " "
                         list.stringLT(sql, x_left + 11.9, y_ue + 5.43, 11, 6, 0.4)
 
                 End Select
 
             Else
 
-                list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("irai_tel"), TypeS.String), x_left + 11.9, y_ue + 4.05, 11, 2.2, 0.5)
+                list.stringLT("TEL." + BlankCheckValue(tmp_row.Item("irai_tel"), TypeS.Str), x_left + 11.9, y_ue + 4.05, 11, 2.2, 0.5)
 
-                If BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.String) = "" Then
+                If BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.Str) = "" Then
                     sql = ""
                 Else
-                    sql = "〒" & Mid(BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.String), 1, 3) & "-" & Mid(BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.String), 4)
+                    sql = "〒" & Mid(BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(tmp_row.Item("irai_zip"), TypeS.Str), 4)
 
                 End If
 
 
                 list.stringLT(sql, x_left + 15.6, y_ue + 4.05, 11, 1.2, 0.5)
 
-                sql = BlankCheckValue(tmp_row.Item("irai_add1"), TypeS.String) + vbNewLine + BlankCheckValue(tmp_row.Item("irai_add2"), TypeS.String)
+                sql = BlankCheckValue(tmp_row.Item("irai_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(tmp_row.Item("irai_add2"), TypeS.Str)
 
                 list.stringLT(sql, x_left + 11.9, y_ue + 4.35, 11, 6, 0.7)
 
-                sql = BlankCheckValue(tmp_row.Item("irai_name2"), TypeS.String)
+                sql = BlankCheckValue(tmp_row.Item("irai_name2"), TypeS.Str)
                 list.stringLT(sql, x_left + 11.9, y_ue + 5.04, 11, 6, 0.4)
 
-                sql = BlankCheckValue(tmp_row.Item("irai_name"), TypeS.String) + " "
-                Select Case BlankCheckValue(tmp_row.Item("irai_keisyo"), TypeS.String)
+                sql = BlankCheckValue(tmp_row.Item("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(tmp_row.Item("irai_keisyo"), TypeS.Str)
                     Case "001"
                         sql = sql & "様"
                     Case "002"
@@ -955,7 +955,7 @@ Public Class Cpt_A5_laser_collect_new
             '商品名１
             sql = ""
             If tmp_row.Item("print_flg1").ToString = "1" Then
-                sql = BlankCheckValue(BlankCheckValue(tmp_row.Item("syohin_name1"), TypeS.String) & IIf(BlankCheckValue(tmp_row.Item("Syohin_su1"), TypeS.Long) = 0, "", " × " & BlankCheckValue(tmp_row.Item("Syohin_su1"), TypeS.Long).ToString), TypeS.String)
+                sql = BlankCheckValue(BlankCheckValue(tmp_row.Item("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(tmp_row.Item("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(tmp_row.Item("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
 
                 list.stringLT(sql, x_left + 11.9, y_ue + 5.8, 8, 5.6, 0.25)
 
@@ -963,7 +963,7 @@ Public Class Cpt_A5_laser_collect_new
             '商品名２
             sql = ""
             If tmp_row.Item("print_flg2").ToString = "1" Then
-                sql = BlankCheckValue(BlankCheckValue(tmp_row.Item("syohin_name2"), TypeS.String) & IIf(BlankCheckValue(tmp_row.Item("Syohin_su2"), TypeS.Long) = 0, "", " × " & BlankCheckValue(tmp_row.Item("Syohin_su2"), TypeS.Long).ToString), TypeS.String)
+                sql = BlankCheckValue(BlankCheckValue(tmp_row.Item("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(tmp_row.Item("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(tmp_row.Item("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
 
                 list.stringLT(sql, x_left + 11.9, y_ue + 6.04, 8, 5.6, 0.25)
 
@@ -972,7 +972,7 @@ Public Class Cpt_A5_laser_collect_new
             '商品名３
             sql = ""
             If tmp_row.Item("print_flg3").ToString = "1" Then
-                sql = BlankCheckValue(BlankCheckValue(tmp_row.Item("syohin_name3"), TypeS.String) & IIf(BlankCheckValue(tmp_row.Item("Syohin_su3"), TypeS.Long) = 0, "", " × " & BlankCheckValue(tmp_row.Item("Syohin_su3"), TypeS.Long).ToString), TypeS.String)
+                sql = BlankCheckValue(BlankCheckValue(tmp_row.Item("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(tmp_row.Item("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(tmp_row.Item("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
 
                 list.stringLT(sql, x_left + 11.9, y_ue + 6.29, 8, 5.6, 0.25)
 
@@ -981,14 +981,14 @@ Public Class Cpt_A5_laser_collect_new
             '摘要
             sql = ""
             If tmp_row.Item("tekiyo_print_kbn").ToString = "1" Then
-                sql = BlankCheckValue(tmp_row.Item("tekiyo"), TypeS.String)
+                sql = BlankCheckValue(tmp_row.Item("tekiyo"), TypeS.Str)
                 list.stringLT(sql, x_left + 11.9, y_ue + 6.6, 8, 5.6, 0.3)
             End If
 
             '熨斗
             sql = ""
             If tmp_row.Item("nosi_print_kbn").ToString = "1" Then
-                sql = BlankCheckValue(tmp_row.Item("nosi"), TypeS.String)
+                sql = BlankCheckValue(tmp_row.Item("nosi"), TypeS.Str)
                 list.stringLT(sql, x_left + 11.9, y_ue + 6.9, 8, 5.6, 0.3)
             End If
 
@@ -1014,9 +1014,9 @@ Public Class Cpt_A5_laser_collect_new
 
             '受取日印字
             If tmp_row.Item("ukedt_print_kbn").ToString = "1" Then
-                list.stringLT(BlankCheckValue(tmp_row.Item("ukedt_yy"), TypeS.String).ToString.PadLeft(4, " "c).Substring(2, 2), x_left + 18.1, y_ue + 0.6, 8, 0.4, 0.3)
-                list.stringLT(BlankCheckValue(tmp_row.Item("ukedt_mm"), TypeS.String).ToString.PadLeft(2, " "c), x_left + 18.8, y_ue + 0.6, 8, 0.4, 0.3)
-                list.stringLT(BlankCheckValue(tmp_row.Item("ukedt_dd"), TypeS.String).ToString.PadLeft(2, " "c), x_left + 19.35, y_ue + 0.6, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(tmp_row.Item("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), x_left + 18.1, y_ue + 0.6, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(tmp_row.Item("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), x_left + 18.8, y_ue + 0.6, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(tmp_row.Item("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), x_left + 19.35, y_ue + 0.6, 8, 0.4, 0.3)
 
             End If
 
@@ -1090,7 +1090,7 @@ Public Class Cpt_A5_laser_collect_new
 
             '新ロケーションコード
             sql = ""
-            sql = BlankCheckValue(tmp_row.Item("lcd"), TypeS.String)
+            sql = BlankCheckValue(tmp_row.Item("lcd"), TypeS.Str)
             list.stringLT(sql, x_left + 12.7, y_ue + 7.55, 7, 1, 0.3)
             list.stringLT("0120-01-9625", x_left + 11.7, y_ue + 8.1, 8, 2.2, 0.4)
 

@@ -577,21 +577,21 @@ Public Class Cpt_A5_laser_time_a4
             If r("print_flg1").ToString = "1" Then
                 ' The quantity is appended only when it is non-zero: quantity 3 prints "name × 3",
                 ' and quantity 0 prints the name alone.
-                ls_address = BlankCheckValue(BlankCheckValue(r("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(r("Syohin_su1"), TypeS.Dec) = 0, "", " × " + (BlankCheckValue(r("Syohin_su1"), TypeS.Dec)).ToString), TypeS.Str)
+                ls_address = BlankCheckValue(BlankCheckValue(r("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(r("Syohin_su1"), TypeS.Num) = 0, "", " × " + (BlankCheckValue(r("Syohin_su1"), TypeS.Num)).ToString), TypeS.Str)
                 cl_list.stringLT(ls_address, tmpleft + 1.9, tmptop2 + 5.85, 10, 4, 0.45)
             End If
 
             '商品明細２
             ls_address = ""
             If r("print_flg2").ToString = "1" Then
-                ls_address = BlankCheckValue(BlankCheckValue(r("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(r("Syohin_su2"), TypeS.Dec) = 0, "", " × " + (BlankCheckValue(r("Syohin_su2"), TypeS.Dec)).ToString), TypeS.Str)
+                ls_address = BlankCheckValue(BlankCheckValue(r("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(r("Syohin_su2"), TypeS.Num) = 0, "", " × " + (BlankCheckValue(r("Syohin_su2"), TypeS.Num)).ToString), TypeS.Str)
                 cl_list.stringLT(ls_address, tmpleft + 1.9, tmptop2 + 6.25, 10, 4, 0.45)
             End If
 
             '商品明細３
             ls_address = ""
             If r("print_flg3").ToString = "1" Then
-                ls_address = BlankCheckValue(BlankCheckValue(r("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(r("Syohin_su3"), TypeS.Dec) = 0, "", " × " + (BlankCheckValue(r("Syohin_su3"), TypeS.Dec)).ToString), TypeS.Str)
+                ls_address = BlankCheckValue(BlankCheckValue(r("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(r("Syohin_su3"), TypeS.Num) = 0, "", " × " + (BlankCheckValue(r("Syohin_su3"), TypeS.Num)).ToString), TypeS.Str)
                 cl_list.stringLT(ls_address, tmpleft + 1.9, tmptop2 + 6.65, 10, 4, 0.45)
             End If
 
@@ -849,21 +849,21 @@ Public Class Cpt_A5_laser_time_a4
             '商品明細１
             ls_address = ""
             If r("print_flg1").ToString = "1" Then
-                ls_address = BlankCheckValue(BlankCheckValue(r("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(r("Syohin_su1"), TypeS.Dec) = 0, "", " × " + (BlankCheckValue(r("Syohin_su1"), TypeS.Dec)).ToString), TypeS.Str)
+                ls_address = BlankCheckValue(BlankCheckValue(r("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(r("Syohin_su1"), TypeS.Num) = 0, "", " × " + (BlankCheckValue(r("Syohin_su1"), TypeS.Num)).ToString), TypeS.Str)
                 cl_list.stringLT(ls_address, tmpleft + 11.9, tmptop2 + 5.5, 8, 5.6, 0.3)
             End If
 
             '商品明細２
             ls_address = ""
             If r("print_flg2").ToString = "1" Then
-                ls_address = BlankCheckValue(BlankCheckValue(r("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(r("Syohin_su2"), TypeS.Dec) = 0, "", " × " + (BlankCheckValue(r("Syohin_su2"), TypeS.Dec)).ToString), TypeS.Str)
+                ls_address = BlankCheckValue(BlankCheckValue(r("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(r("Syohin_su2"), TypeS.Num) = 0, "", " × " + (BlankCheckValue(r("Syohin_su2"), TypeS.Num)).ToString), TypeS.Str)
                 cl_list.stringLT(ls_address, tmpleft + 11.9, tmptop2 + 5.8, 8, 5.6, 0.3)
             End If
 
             '商品明細３
             ls_address = ""
             If r("print_flg3").ToString = "1" Then
-                ls_address = BlankCheckValue(BlankCheckValue(r("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(r("Syohin_su3"), TypeS.Dec) = 0, "", " × " + (BlankCheckValue(r("Syohin_su3"), TypeS.Dec)).ToString), TypeS.Str)
+                ls_address = BlankCheckValue(BlankCheckValue(r("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(r("Syohin_su3"), TypeS.Num) = 0, "", " × " + (BlankCheckValue(r("Syohin_su3"), TypeS.Num)).ToString), TypeS.Str)
                 cl_list.stringLT(ls_address, tmpleft + 11.9, tmptop2 + 6.1, 8, 5.6, 0.3)
             End If
             '個口

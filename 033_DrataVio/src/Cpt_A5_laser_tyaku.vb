@@ -572,15 +572,15 @@ Public Class Cpt_A5_laser_tyaku
                     ' Only flag "1" prints an item line. A zero or empty quantity prints the name
                     ' alone, otherwise " × n" is appended. Example: quantity 3 gives "name × 3".
                     ' Lines are joined with CrLf, so skipped items leave no blank line.
-                    telstr = BlankCheckValue(BlankCheckValue(mrow.Item("syohin_name1")) & IIf(BlankCheckValue(mrow.Item("Syohin_su1"), TypeS.Numeric) = 0, "", " × " & BlankCheckValue(mrow.Item("Syohin_su1"), TypeS.Numeric).ToString))
+                    telstr = BlankCheckValue(BlankCheckValue(mrow.Item("syohin_name1")) & IIf(BlankCheckValue(mrow.Item("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(mrow.Item("Syohin_su1"), TypeS.Num).ToString))
                 End If
                 If mrow.Item("print_flg2").ToString = "1" Then
                     If telstr <> "" Then telstr = telstr & vbCrLf
-                    telstr = telstr + BlankCheckValue(BlankCheckValue(mrow.Item("syohin_name2")) & IIf(BlankCheckValue(mrow.Item("Syohin_su2"), TypeS.Numeric) = 0, "", " × " & BlankCheckValue(mrow.Item("Syohin_su2"), TypeS.Numeric).ToString))
+                    telstr = telstr + BlankCheckValue(BlankCheckValue(mrow.Item("syohin_name2")) & IIf(BlankCheckValue(mrow.Item("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(mrow.Item("Syohin_su2"), TypeS.Num).ToString))
                 End If
                 If mrow.Item("print_flg3").ToString = "1" Then
                     If telstr <> "" Then telstr = telstr & vbCrLf
-                    telstr = telstr + BlankCheckValue(BlankCheckValue(mrow.Item("syohin_name3")) & IIf(BlankCheckValue(mrow.Item("Syohin_su3"), TypeS.Numeric) = 0, "", " × " & BlankCheckValue(mrow.Item("Syohin_su3"), TypeS.Numeric).ToString))
+                    telstr = telstr + BlankCheckValue(BlankCheckValue(mrow.Item("syohin_name3")) & IIf(BlankCheckValue(mrow.Item("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(mrow.Item("Syohin_su3"), TypeS.Num).ToString))
                 End If
                 list.stringLT(telstr, ln + 1.8, Y + 7.2, 10, 6.5, 0.55)
                 list.stringLT(telstr, ln + 1.75, Y + 5.5 + 7.4, 8, 3.5, CDec(0.9))
@@ -874,15 +874,15 @@ GN_ULabel_99999:
                 '商品名
                 telstr = ""
                 If mrow.Item("print_flg1").ToString = "1" Then
-                    telstr = BlankCheckValue(BlankCheckValue(mrow.Item("syohin_name1")) & IIf(BlankCheckValue(mrow.Item("Syohin_su1"), TypeS.Numeric) = 0, "", " × " & BlankCheckValue(mrow.Item("Syohin_su1"), TypeS.Numeric).ToString))
+                    telstr = BlankCheckValue(BlankCheckValue(mrow.Item("syohin_name1")) & IIf(BlankCheckValue(mrow.Item("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(mrow.Item("Syohin_su1"), TypeS.Num).ToString))
                 End If
                 If mrow.Item("print_flg2").ToString = "1" Then
                     If telstr <> "" Then telstr = telstr & vbCrLf
-                    telstr = telstr + BlankCheckValue(BlankCheckValue(mrow.Item("syohin_name2")) & IIf(BlankCheckValue(mrow.Item("Syohin_su2"), TypeS.Numeric) = 0, "", " × " & BlankCheckValue(mrow.Item("Syohin_su2"), TypeS.Numeric).ToString))
+                    telstr = telstr + BlankCheckValue(BlankCheckValue(mrow.Item("syohin_name2")) & IIf(BlankCheckValue(mrow.Item("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(mrow.Item("Syohin_su2"), TypeS.Num).ToString))
                 End If
                 If mrow.Item("print_flg3").ToString = "1" Then
                     If telstr <> "" Then telstr = telstr & vbCrLf
-                    telstr = telstr + BlankCheckValue(BlankCheckValue(mrow.Item("syohin_name3")) & IIf(BlankCheckValue(mrow.Item("Syohin_su3"), TypeS.Numeric) = 0, "", " × " & BlankCheckValue(mrow.Item("Syohin_su3"), TypeS.Numeric).ToString))
+                    telstr = telstr + BlankCheckValue(BlankCheckValue(mrow.Item("syohin_name3")) & IIf(BlankCheckValue(mrow.Item("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(mrow.Item("Syohin_su3"), TypeS.Num).ToString))
                 End If
                 list.stringLT(telstr, ln + 11.9, Y + 6.7, 8, 5.6, 0.5)
                 '摘要印字

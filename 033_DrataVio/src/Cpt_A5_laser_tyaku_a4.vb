@@ -241,22 +241,22 @@ Public Class Cpt_A5_laser_tyaku_a4
                     'xmlレコードがセットされた場合
                     For Each r As DataRow In dsx.Tables(0).Rows
                         ' Only rows whose prtno is "242" are kept.
-                        If cmn.BlankCheckValue(r("prtno"), cmn.TypeS.str_type).ToString = "242" Then
+                        If cmn.BlankCheckValue(r("prtno"), cmn.TypeS.Str).ToString = "242" Then
                             Dim l1data() As String
                             ' Ten slots are used by the drawing loop in PrintPage. 1–4 hold the
                             ' start and end coordinates, 5 the width, 6 the height, 7 the kind, 8
                             ' the text and 9 the text size.
                             l1data = Array.CreateInstance(GetType(String), 10)
-                            l1data(0) = cmn.BlankCheckValue(r("prtno"), cmn.TypeS.str_type).ToString
-                            l1data(1) = cmn.BlankCheckValue(r("x"), cmn.TypeS.str_type).ToString       '開始X
-                            l1data(2) = cmn.BlankCheckValue(r("y"), cmn.TypeS.str_type).ToString       '開始Y
-                            l1data(3) = cmn.BlankCheckValue(r("x1"), cmn.TypeS.str_type).ToString       '終了X
-                            l1data(4) = cmn.BlankCheckValue(r("y1"), cmn.TypeS.str_type).ToString       '終了Y
-                            l1data(5) = cmn.BlankCheckValue(r("wid"), cmn.TypeS.str_type).ToString       '太さ
-                            l1data(6) = cmn.BlankCheckValue(r("heig"), cmn.TypeS.str_type).ToString       '高さ
-                            l1data(7) = cmn.BlankCheckValue(r("syurui"), cmn.TypeS.str_type).ToString       '書式
-                            l1data(8) = cmn.BlankCheckValue(r("moji"), cmn.TypeS.str_type).ToString       '文字
-                            l1data(9) = cmn.BlankCheckValue(r("mojisize"), cmn.TypeS.str_type).ToString       '文字サイズ
+                            l1data(0) = cmn.BlankCheckValue(r("prtno"), cmn.TypeS.Str).ToString
+                            l1data(1) = cmn.BlankCheckValue(r("x"), cmn.TypeS.Str).ToString       '開始X
+                            l1data(2) = cmn.BlankCheckValue(r("y"), cmn.TypeS.Str).ToString       '開始Y
+                            l1data(3) = cmn.BlankCheckValue(r("x1"), cmn.TypeS.Str).ToString       '終了X
+                            l1data(4) = cmn.BlankCheckValue(r("y1"), cmn.TypeS.Str).ToString       '終了Y
+                            l1data(5) = cmn.BlankCheckValue(r("wid"), cmn.TypeS.Str).ToString       '太さ
+                            l1data(6) = cmn.BlankCheckValue(r("heig"), cmn.TypeS.Str).ToString       '高さ
+                            l1data(7) = cmn.BlankCheckValue(r("syurui"), cmn.TypeS.Str).ToString       '書式
+                            l1data(8) = cmn.BlankCheckValue(r("moji"), cmn.TypeS.Str).ToString       '文字
+                            l1data(9) = cmn.BlankCheckValue(r("mojisize"), cmn.TypeS.Str).ToString       '文字サイズ
 
                             fixprintdata.Add(l1data)
                         End If
@@ -376,7 +376,7 @@ Public Class Cpt_A5_laser_tyaku_a4
 
             '送り状種類
             Dim okuri_siwakeCd As String
-            If cmn.BlankCheckValue(dsrow("siwake_cd").ToString, cmn.TypeS.str_type) = "" Then
+            If cmn.BlankCheckValue(dsrow("siwake_cd").ToString, cmn.TypeS.Str) = "" Then
                 okuri_siwakeCd = ""
             Else
                 ' Drops the first character and keeps the next six, for example "9993999" gives
@@ -415,36 +415,36 @@ Public Class Cpt_A5_laser_tyaku_a4
             dis_mot = ""
             ' Most fields are printed three times: once in the upper-left area, and twice 8 units
             ' lower as two copies 10 units apart.
-            cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("todoke_tel"), cmn.TypeS.str_type), prtx + 1.4, prty + 1.75, 12, 3.5, 0.5)      '届先TEL
-            cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("todoke_tel"), cmn.TypeS.str_type), prtx + 1.4, prty + 1.75 + 8, 10, 2.2, 0.5)      '届先TEL
-            cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("todoke_tel"), cmn.TypeS.str_type), prtx + 1.4 + 10, prty + 1.75 + 8, 10, 2.2, 0.5)      '届先TEL
+            cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("todoke_tel"), cmn.TypeS.Str), prtx + 1.4, prty + 1.75, 12, 3.5, 0.5)      '届先TEL
+            cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("todoke_tel"), cmn.TypeS.Str), prtx + 1.4, prty + 1.75 + 8, 10, 2.2, 0.5)      '届先TEL
+            cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("todoke_tel"), cmn.TypeS.Str), prtx + 1.4 + 10, prty + 1.75 + 8, 10, 2.2, 0.5)      '届先TEL
 
-            If cmn.BlankCheckValue(dsrow("todoke_zip"), cmn.TypeS.str_type) = "" Then
+            If cmn.BlankCheckValue(dsrow("todoke_zip"), cmn.TypeS.Str) = "" Then
                 dis_mot = ""
             Else
                 ' The postal code is split after its third character, for example "9999999" gives
                 ' "〒999-9999". A blank code prints nothing.
-                dis_mot = "〒" & Mid(cmn.BlankCheckValue(dsrow("todoke_zip"), cmn.TypeS.str_type), 1, 3) + "-" + Mid(cmn.BlankCheckValue(dsrow("todoke_zip"), cmn.TypeS.str_type), 4)
+                dis_mot = "〒" & Mid(cmn.BlankCheckValue(dsrow("todoke_zip"), cmn.TypeS.Str), 1, 3) + "-" + Mid(cmn.BlankCheckValue(dsrow("todoke_zip"), cmn.TypeS.Str), 4)
             End If
             cClass.stringLT(dis_mot, prtx + 1.4, prty + 2.2, 12, 3.5, 0.4)      '届先郵便番号
             cClass.stringLT(dis_mot, prtx + 4, prty + 1.75 + 8, 10, 1, 0.4)      '届先郵便番号
             cClass.stringLT(dis_mot, prtx + 4 + 10, prty + 1.75 + 8, 10, 1, 0.4)      '届先郵便番号
 
             dis_mot = ""
-            dis_mot = cmn.BlankCheckValue(dsrow("todoke_add1"), cmn.TypeS.str_type) + vbCrLf + cmn.BlankCheckValue(dsrow("todoke_add2"), cmn.TypeS.str_type)
+            dis_mot = cmn.BlankCheckValue(dsrow("todoke_add1"), cmn.TypeS.Str) + vbCrLf + cmn.BlankCheckValue(dsrow("todoke_add2"), cmn.TypeS.Str)
             cClass.stringLT(dis_mot, prtx + 1.4, prty + 2.6, 11, 3.5, 1.7)      '届先住所1・2
             cClass.stringLT(dis_mot, prtx + 1.4, prty + 2.1 + 8, 10, 3.5, 0.8)      '届先住所1・2
             cClass.stringLT(dis_mot, prtx + 1.4 + 10, prty + 2.1 + 8, 10, 3.5, 0.8)      '届先住所1・2
 
-            dis_mot = cmn.BlankCheckValue(dsrow("todoke_name2"), cmn.TypeS.str_type)
+            dis_mot = cmn.BlankCheckValue(dsrow("todoke_name2"), cmn.TypeS.Str)
             cClass.stringLT(dis_mot, prtx + 1.4, prty + 4.3, 12, 3.5, 0.6)      '届先社名
             cClass.stringLT(dis_mot, prtx + 1.4, prty + 2.9 + 8, 10, 3.5, 0.4)      '届先社名
             cClass.stringLT(dis_mot, prtx + 1.4 + 10, prty + 2.9 + 8, 10, 3.5, 0.4)      '届先社名
 
             ' Honorific codes: "002" gives 御中 and "003" gives 先生. Any other value, including
             ' blank, gives 様.
-            dis_mot = cmn.BlankCheckValue(dsrow("todoke_name"), cmn.TypeS.str_type) + " "
-            Select Case cmn.BlankCheckValue(dsrow("todoke_keisyo"), cmn.TypeS.str_type)
+            dis_mot = cmn.BlankCheckValue(dsrow("todoke_name"), cmn.TypeS.Str) + " "
+            Select Case cmn.BlankCheckValue(dsrow("todoke_keisyo"), cmn.TypeS.Str)
                 Case "001"
                     dis_mot += "様"
                 Case "002"
@@ -469,26 +469,26 @@ Public Class Cpt_A5_laser_tyaku_a4
                 Select Case dsrow("irai_print_kbn").ToString
                     Case "1"
                         '依頼主印刷
-                        cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("irai_tel"), cmn.TypeS.str_type), prtx + 1.8, prty + 5.5, 11, 3.2, 0.3)      '発送先TEL
-                        cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("irai_tel"), cmn.TypeS.str_type), prtx + 1.75, prty + 4.3 + 7.4, 11, 2, 0.3)      '発送先TEL
-                        cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("irai_tel"), cmn.TypeS.str_type), prtx + 1.75 + 10, prty + 4.3 + 7.4, 11, 2, 0.3)      '発送先TEL
+                        cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("irai_tel"), cmn.TypeS.Str), prtx + 1.8, prty + 5.5, 11, 3.2, 0.3)      '発送先TEL
+                        cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("irai_tel"), cmn.TypeS.Str), prtx + 1.75, prty + 4.3 + 7.4, 11, 2, 0.3)      '発送先TEL
+                        cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("irai_tel"), cmn.TypeS.Str), prtx + 1.75 + 10, prty + 4.3 + 7.4, 11, 2, 0.3)      '発送先TEL
 
-                        If cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.str_type) = "" Then
+                        If cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.Str) = "" Then
                             dis_mot = ""
                         Else
-                            dis_mot = "〒" & Mid(cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.str_type), 1, 3) + "-" + Mid(cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.str_type), 4)
+                            dis_mot = "〒" & Mid(cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.Str), 1, 3) + "-" + Mid(cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.Str), 4)
                         End If
                         cClass.stringLT(dis_mot, prtx + 1.8, prty + 5.8, 11, 3.2, 0.3)      '発送先郵便番号
                         cClass.stringLT(dis_mot, prtx + 4.1, prty + 4.3 + 7.4, 11, 1, 0.3)      '発送先郵便番号
                         cClass.stringLT(dis_mot, prtx + 4.1 + 10, prty + 4.3 + 7.4, 11, 1, 0.3)      '発送先郵便番号
 
-                        dis_mot = cmn.BlankCheckValue(dsrow("irai_add1"), cmn.TypeS.str_type)
-                        If cmn.BlankCheckValue(dsrow("irai_add2"), cmn.TypeS.str_type).ToString <> "" Then
-                            dis_mot += vbCrLf + cmn.BlankCheckValue(dsrow("irai_add2"), cmn.TypeS.str_type)
+                        dis_mot = cmn.BlankCheckValue(dsrow("irai_add1"), cmn.TypeS.Str)
+                        If cmn.BlankCheckValue(dsrow("irai_add2"), cmn.TypeS.Str).ToString <> "" Then
+                            dis_mot += vbCrLf + cmn.BlankCheckValue(dsrow("irai_add2"), cmn.TypeS.Str)
                         End If
                         ' With no company line, the address gets a taller box (0.7 instead of
                         ' 0.4), because it does not share the space.
-                        If cmn.BlankCheckValue(dsrow("irai_name2"), cmn.TypeS.str_type).ToString <> "" Then
+                        If cmn.BlankCheckValue(dsrow("irai_name2"), cmn.TypeS.Str).ToString <> "" Then
                             cClass.stringLT(dis_mot, prtx + 1.8, prty + 6.1, 11, 3.2, 0.4)      '発送先住所1・2
                             cClass.stringLT(dis_mot, prtx + 1.75, prty + 4.6 + 7.4, 10, 3.2, 0.4)      '発送先住所1・2
                             cClass.stringLT(dis_mot, prtx + 1.75 + 10, prty + 4.6 + 7.4, 10, 3.2, 0.4)      '発送先住所1・2
@@ -499,13 +499,13 @@ Public Class Cpt_A5_laser_tyaku_a4
                             cClass.stringLT(dis_mot, prtx + 1.75 + 10, prty + 4.6 + 7.4, 10, 3.2, 0.7)      '発送先住所1・2
 
                         End If
-                        dis_mot = cmn.BlankCheckValue(dsrow("irai_name2"), cmn.TypeS.str_type)
+                        dis_mot = cmn.BlankCheckValue(dsrow("irai_name2"), cmn.TypeS.Str)
                         cClass.stringLT(dis_mot, prtx + 1.8, prty + 6.5, 11, 6.5, 0.3)      '発送先社名
                         cClass.stringLT(dis_mot, prtx + 1.75, prty + 5.0 + 7.4, 11, 3.2, 0.2)      '発送先社名
                         cClass.stringLT(dis_mot, prtx + 1.75 + 10, prty + 5.0 + 7.4, 11, 3.2, 0.2)      '発送先社名
 
-                        dis_mot = cmn.BlankCheckValue(dsrow("irai_name"), cmn.TypeS.str_type) + " "
-                        Select Case cmn.BlankCheckValue(dsrow("irai_keisyo"), cmn.TypeS.str_type)
+                        dis_mot = cmn.BlankCheckValue(dsrow("irai_name"), cmn.TypeS.Str) + " "
+                        Select Case cmn.BlankCheckValue(dsrow("irai_keisyo"), cmn.TypeS.Str)
                             Case "001"
                                 dis_mot += "様"
                             Case "002"
@@ -520,24 +520,24 @@ Public Class Cpt_A5_laser_tyaku_a4
                         cClass.stringLT(dis_mot, prtx + 1.75 + 10, prty + 5.2 + 7.4, 11, 3.2, 0.4)      '発送先名
                     Case "2"
                         '自社印刷
-                        cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("company_tel"), cmn.TypeS.str_type), prtx + 1.8, prty + 5.5, 11, 3.2, 0.3)      '発送先TEL
-                        cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("company_tel"), cmn.TypeS.str_type), prtx + 1.75, prty + 4.3 + 7.4, 11, 2, 0.3)      '発送先TEL
-                        cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("company_tel"), cmn.TypeS.str_type), prtx + 1.75 + 10, prty + 4.3 + 7.4, 11, 2, 0.3)      '発送先TEL
+                        cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("company_tel"), cmn.TypeS.Str), prtx + 1.8, prty + 5.5, 11, 3.2, 0.3)      '発送先TEL
+                        cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("company_tel"), cmn.TypeS.Str), prtx + 1.75, prty + 4.3 + 7.4, 11, 2, 0.3)      '発送先TEL
+                        cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("company_tel"), cmn.TypeS.Str), prtx + 1.75 + 10, prty + 4.3 + 7.4, 11, 2, 0.3)      '発送先TEL
 
-                        If cmn.BlankCheckValue(dsrow("company_zip"), cmn.TypeS.str_type) = "" Then
+                        If cmn.BlankCheckValue(dsrow("company_zip"), cmn.TypeS.Str) = "" Then
                             dis_mot = ""
                         Else
-                            dis_mot = "〒" & Mid(cmn.BlankCheckValue(dsrow("company_zip"), cmn.TypeS.str_type), 1, 3) + "-" + Mid(cmn.BlankCheckValue(dsrow("company_zip"), cmn.TypeS.str_type), 4)
+                            dis_mot = "〒" & Mid(cmn.BlankCheckValue(dsrow("company_zip"), cmn.TypeS.Str), 1, 3) + "-" + Mid(cmn.BlankCheckValue(dsrow("company_zip"), cmn.TypeS.Str), 4)
                         End If
                         cClass.stringLT(dis_mot, prtx + 1.8, prty + 5.8, 11, 3.2, 0.3)      '発送先郵便番号
                         cClass.stringLT(dis_mot, prtx + 4.1, prty + 4.3 + 7.4, 11, 1, 0.3)      '発送先郵便番号
                         cClass.stringLT(dis_mot, prtx + 4.1 + 10, prty + 4.3 + 7.4, 11, 1, 0.3)      '発送先郵便番号
 
-                        dis_mot = cmn.BlankCheckValue(dsrow("company_add1"), cmn.TypeS.str_type)
-                        If cmn.BlankCheckValue(dsrow("company_add2"), cmn.TypeS.str_type).ToString <> "" Then
-                            dis_mot += vbCrLf + cmn.BlankCheckValue(dsrow("company_add2"), cmn.TypeS.str_type)
+                        dis_mot = cmn.BlankCheckValue(dsrow("company_add1"), cmn.TypeS.Str)
+                        If cmn.BlankCheckValue(dsrow("company_add2"), cmn.TypeS.Str).ToString <> "" Then
+                            dis_mot += vbCrLf + cmn.BlankCheckValue(dsrow("company_add2"), cmn.TypeS.Str)
                         End If
-                        If cmn.BlankCheckValue(dsrow("company_name"), cmn.TypeS.str_type).ToString <> "" Then
+                        If cmn.BlankCheckValue(dsrow("company_name"), cmn.TypeS.Str).ToString <> "" Then
                             cClass.stringLT(dis_mot, prtx + 1.8, prty + 6.1, 11, 3.2, 0.4)      '発送先住所1・2
                             cClass.stringLT(dis_mot, prtx + 1.75, prty + 4.6 + 7.4, 10, 3.2, 0.4)      '発送先住所1・2
                             cClass.stringLT(dis_mot, prtx + 1.75 + 10, prty + 4.6 + 7.4, 10, 3.2, 0.4)      '発送先住所1・2
@@ -549,14 +549,14 @@ Public Class Cpt_A5_laser_tyaku_a4
 
                         End If
 
-                        dis_mot = cmn.BlankCheckValue(dsrow("company_name"), cmn.TypeS.str_type)
+                        dis_mot = cmn.BlankCheckValue(dsrow("company_name"), cmn.TypeS.Str)
                         cClass.stringLT(dis_mot, prtx + 1.8, prty + 6.5, 11, 6.5, 0.3)      '発送先社名
                         cClass.stringLT(dis_mot, prtx + 1.75, prty + 5.0 + 7.4, 11, 3.2, 0.2)      '発送先社名
                         cClass.stringLT(dis_mot, prtx + 1.75 + 10, prty + 5.0 + 7.4, 11, 3.2, 0.2)      '発送先社名
 
                         ' The own-company variant prints the representative's name with no
                         ' honorific.
-                        dis_mot = cmn.BlankCheckValue(dsrow("daihyo_name"), cmn.TypeS.str_type) + " "
+                        dis_mot = cmn.BlankCheckValue(dsrow("daihyo_name"), cmn.TypeS.Str) + " "
                         cClass.stringLT(dis_mot, prtx + 1.9, prty + 6.8, 11, 6.5, 0.3)      '発送先名
                         cClass.stringLT(dis_mot, prtx + 1.75, prty + 5.2 + 7.4, 11, 3.2, 0.4)      '発送先名
                         cClass.stringLT(dis_mot, prtx + 1.75 + 10, prty + 5.2 + 7.4, 11, 3.2, 0.4)      '発送先名
@@ -564,24 +564,24 @@ Public Class Cpt_A5_laser_tyaku_a4
                 End Select
 
             Else
-                cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("irai_tel"), cmn.TypeS.str_type), prtx + 1.8, prty + 5.5, 11, 3.2, 0.3)      '発送先TEL
-                cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("irai_tel"), cmn.TypeS.str_type), prtx + 1.75, prty + 4.3 + 7.4, 11, 2, 0.3)      '発送先TEL
-                cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("irai_tel"), cmn.TypeS.str_type), prtx + 1.75 + 10, prty + 4.3 + 7.4, 11, 2, 0.3)      '発送先TEL
+                cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("irai_tel"), cmn.TypeS.Str), prtx + 1.8, prty + 5.5, 11, 3.2, 0.3)      '発送先TEL
+                cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("irai_tel"), cmn.TypeS.Str), prtx + 1.75, prty + 4.3 + 7.4, 11, 2, 0.3)      '発送先TEL
+                cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("irai_tel"), cmn.TypeS.Str), prtx + 1.75 + 10, prty + 4.3 + 7.4, 11, 2, 0.3)      '発送先TEL
 
-                If cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.str_type) = "" Then
+                If cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.Str) = "" Then
                     dis_mot = ""
                 Else
-                    dis_mot = "〒" & Mid(cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.str_type), 1, 3) + "-" + Mid(cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.str_type), 4)
+                    dis_mot = "〒" & Mid(cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.Str), 1, 3) + "-" + Mid(cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.Str), 4)
                 End If
                 cClass.stringLT(dis_mot, prtx + 1.8, prty + 5.8, 11, 3.2, 0.3)      '発送先郵便番号
                 cClass.stringLT(dis_mot, prtx + 4.1, prty + 4.3 + 7.4, 11, 1, 0.3)      '発送先郵便番号
                 cClass.stringLT(dis_mot, prtx + 4.1 + 10, prty + 4.3 + 7.4, 11, 1, 0.3)      '発送先郵便番号
 
-                dis_mot = cmn.BlankCheckValue(dsrow("irai_add1"), cmn.TypeS.str_type)
-                If cmn.BlankCheckValue(dsrow("irai_add2"), cmn.TypeS.str_type).ToString <> "" Then
-                    dis_mot += vbCrLf + cmn.BlankCheckValue(dsrow("irai_add2"), cmn.TypeS.str_type)
+                dis_mot = cmn.BlankCheckValue(dsrow("irai_add1"), cmn.TypeS.Str)
+                If cmn.BlankCheckValue(dsrow("irai_add2"), cmn.TypeS.Str).ToString <> "" Then
+                    dis_mot += vbCrLf + cmn.BlankCheckValue(dsrow("irai_add2"), cmn.TypeS.Str)
                 End If
-                If cmn.BlankCheckValue(dsrow("irai_name2"), cmn.TypeS.str_type).ToString <> "" Then
+                If cmn.BlankCheckValue(dsrow("irai_name2"), cmn.TypeS.Str).ToString <> "" Then
                     cClass.stringLT(dis_mot, prtx + 1.8, prty + 6.1, 11, 3.2, 0.4)      '発送先住所1・2
                     cClass.stringLT(dis_mot, prtx + 1.75, prty + 4.6 + 7.4, 10, 3.2, 0.4)      '発送先住所1・2
                     cClass.stringLT(dis_mot, prtx + 1.75 + 10, prty + 4.6 + 7.4, 10, 3.2, 0.4)      '発送先住所1・2
@@ -592,13 +592,13 @@ Public Class Cpt_A5_laser_tyaku_a4
                     cClass.stringLT(dis_mot, prtx + 1.75 + 10, prty + 4.6 + 7.4, 10, 3.2, 0.7)      '発送先住所1・2
 
                 End If
-                dis_mot = cmn.BlankCheckValue(dsrow("irai_name2"), cmn.TypeS.str_type)
+                dis_mot = cmn.BlankCheckValue(dsrow("irai_name2"), cmn.TypeS.Str)
                 cClass.stringLT(dis_mot, prtx + 1.8, prty + 6.5, 11, 6.5, 0.3)      '発送先社名
                 cClass.stringLT(dis_mot, prtx + 1.75, prty + 5.0 + 7.4, 11, 3.2, 0.2)      '発送先社名
                 cClass.stringLT(dis_mot, prtx + 1.75 + 10, prty + 5.0 + 7.4, 11, 3.2, 0.2)      '発送先社名
 
-                dis_mot = cmn.BlankCheckValue(dsrow("irai_name"), cmn.TypeS.str_type) + " "
-                Select Case cmn.BlankCheckValue(dsrow("irai_keisyo"), cmn.TypeS.str_type)
+                dis_mot = cmn.BlankCheckValue(dsrow("irai_name"), cmn.TypeS.Str) + " "
+                Select Case cmn.BlankCheckValue(dsrow("irai_keisyo"), cmn.TypeS.Str)
                     Case "001"
                         dis_mot += "様"
                     Case "002"
@@ -616,18 +616,18 @@ Public Class Cpt_A5_laser_tyaku_a4
             dis_mot = ""
             ' Each product flagged "1" gives one line of name plus " × qty". The quantity is left
             ' off when it is 0 or blank. Lines are joined with CRLF and no leading blank line.
-            If dsrow("print_flg1").ToString = "1" Then dis_mot = cmn.BlankCheckValue(cmn.BlankCheckValue(dsrow("syohin_name1"), cmn.TypeS.str_type) & IIf(cmn.BlankCheckValue(dsrow("Syohin_su1"), cmn.TypeS.int_type) = 0, "", " × " & cmn.BlankCheckValue(dsrow("Syohin_su1"), cmn.TypeS.int_type).ToString), cmn.TypeS.str_type)
+            If dsrow("print_flg1").ToString = "1" Then dis_mot = cmn.BlankCheckValue(cmn.BlankCheckValue(dsrow("syohin_name1"), cmn.TypeS.Str) & IIf(cmn.BlankCheckValue(dsrow("Syohin_su1"), cmn.TypeS.Num) = 0, "", " × " & cmn.BlankCheckValue(dsrow("Syohin_su1"), cmn.TypeS.Num).ToString), cmn.TypeS.Str)
             If dsrow("print_flg2").ToString = "1" Then
                 If dis_mot <> "" Then
                     dis_mot += vbCrLf
                 End If
-                dis_mot += cmn.BlankCheckValue(cmn.BlankCheckValue(dsrow("syohin_name2"), cmn.TypeS.str_type) & IIf(cmn.BlankCheckValue(dsrow("Syohin_su2"), cmn.TypeS.int_type) = 0, "", " × " & cmn.BlankCheckValue(dsrow("Syohin_su2"), cmn.TypeS.int_type).ToString), cmn.TypeS.str_type)
+                dis_mot += cmn.BlankCheckValue(cmn.BlankCheckValue(dsrow("syohin_name2"), cmn.TypeS.Str) & IIf(cmn.BlankCheckValue(dsrow("Syohin_su2"), cmn.TypeS.Num) = 0, "", " × " & cmn.BlankCheckValue(dsrow("Syohin_su2"), cmn.TypeS.Num).ToString), cmn.TypeS.Str)
             End If
             If dsrow("print_flg3").ToString = "1" Then
                 If dis_mot <> "" Then
                     dis_mot += vbCrLf
                 End If
-                dis_mot += cmn.BlankCheckValue(cmn.BlankCheckValue(dsrow("syohin_name3"), cmn.TypeS.str_type) & IIf(cmn.BlankCheckValue(dsrow("Syohin_su3"), cmn.TypeS.int_type) = 0, "", " × " & cmn.BlankCheckValue(dsrow("Syohin_su3"), cmn.TypeS.int_type).ToString), cmn.TypeS.str_type)
+                dis_mot += cmn.BlankCheckValue(cmn.BlankCheckValue(dsrow("syohin_name3"), cmn.TypeS.Str) & IIf(cmn.BlankCheckValue(dsrow("Syohin_su3"), cmn.TypeS.Num) = 0, "", " × " & cmn.BlankCheckValue(dsrow("Syohin_su3"), cmn.TypeS.Num).ToString), cmn.TypeS.Str)
             End If
 
 
@@ -639,19 +639,19 @@ Public Class Cpt_A5_laser_tyaku_a4
             ' Summary and noshi are drawn only when their print flag is "1". Otherwise the field
             ' stays empty.
             If dsrow("tekiyo_print_kbn").ToString = "1" Then
-                dis_mot = cmn.BlankCheckValue(dsrow("tekiyo"), cmn.TypeS.str_type)
+                dis_mot = cmn.BlankCheckValue(dsrow("tekiyo"), cmn.TypeS.Str)
                 cClass.stringLT(dis_mot, prtx + 1.8, prty + 7.8, 10, 3.5, 0.5)      '摘要
             End If
 
             dis_mot = ""
             If dsrow("nosi_print_kbn").ToString = "1" Then
-                dis_mot = cmn.BlankCheckValue(dsrow("nosi"), cmn.TypeS.str_type)
+                dis_mot = cmn.BlankCheckValue(dsrow("nosi"), cmn.TypeS.Str)
                 cClass.stringLT(dis_mot, prtx + 1.8, prty + 8.3, 10, 3.5, 0.2)      '熨斗
             End If
 
 
             ' The tracking number is read once here and reused for the right-half copy.
-            Dim toiawase As String = cmn.BlankCheckValue(dsrow("toiawase"), cmn.TypeS.str_type)
+            Dim toiawase As String = cmn.BlankCheckValue(dsrow("toiawase"), cmn.TypeS.Str)
             ' A non-blank tracking number must have at least 12 characters, or Substring throws.
             ' It prints as 4-4-4, for example "111111111111" gives "1111-1111-1111".
             If toiawase <> "" Then
@@ -674,15 +674,15 @@ Public Class Cpt_A5_laser_tyaku_a4
             ' The year is padded to 4 characters and its last two are kept, for example 2024 gives
             ' "24". Month and day are padded with spaces, not zeros.
             If dsrow("ukedt_print_kbn").ToString = "1" Then
-                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_yy"), cmn.TypeS.str_type).ToString.PadLeft(4, " "c).Substring(2, 2), prtx + 6.8, prty + 2.45, 11, 0.5, 0.5)      '受付日
-                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_mm"), cmn.TypeS.str_type).ToString.PadLeft(2, " "c), prtx + 7.8, prty + 2.45, 11, 0.5, 0.5)      '受付日
-                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_dd"), cmn.TypeS.str_type).ToString.PadLeft(2, " "c), prtx + 8.9, prty + 2.45, 11, 0.5, 0.5)      '受付日
-                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_yy"), cmn.TypeS.str_type).ToString.PadLeft(4, " "c).Substring(2, 2), prtx + 6.8, prty + 2.8 + 8, 11, 0.5, 0.5)      '受付日
-                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_mm"), cmn.TypeS.str_type).ToString.PadLeft(2, " "c), prtx + 7.8, prty + 2.8 + 8, 11, 0.5, 0.5)      '受付日
-                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_dd"), cmn.TypeS.str_type).ToString.PadLeft(2, " "c), prtx + 8.9, prty + 2.8 + 8, 11, 0.5, 0.5)      '受付日
-                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_yy"), cmn.TypeS.str_type).ToString.PadLeft(4, " "c).Substring(2, 2), prtx + 6.8 + 10, prty + 2.8 + 8, 11, 0.5, 0.5)      '受付日
-                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_mm"), cmn.TypeS.str_type).ToString.PadLeft(2, " "c), prtx + 7.8 + 10, prty + 2.8 + 8, 11, 0.5, 0.5)      '受付日
-                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_dd"), cmn.TypeS.str_type).ToString.PadLeft(2, " "c), prtx + 8.9 + 10, prty + 2.8 + 8, 11, 0.5, 0.5)      '受付日
+                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_yy"), cmn.TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), prtx + 6.8, prty + 2.45, 11, 0.5, 0.5)      '受付日
+                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_mm"), cmn.TypeS.Str).ToString.PadLeft(2, " "c), prtx + 7.8, prty + 2.45, 11, 0.5, 0.5)      '受付日
+                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_dd"), cmn.TypeS.Str).ToString.PadLeft(2, " "c), prtx + 8.9, prty + 2.45, 11, 0.5, 0.5)      '受付日
+                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_yy"), cmn.TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), prtx + 6.8, prty + 2.8 + 8, 11, 0.5, 0.5)      '受付日
+                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_mm"), cmn.TypeS.Str).ToString.PadLeft(2, " "c), prtx + 7.8, prty + 2.8 + 8, 11, 0.5, 0.5)      '受付日
+                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_dd"), cmn.TypeS.Str).ToString.PadLeft(2, " "c), prtx + 8.9, prty + 2.8 + 8, 11, 0.5, 0.5)      '受付日
+                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_yy"), cmn.TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), prtx + 6.8 + 10, prty + 2.8 + 8, 11, 0.5, 0.5)      '受付日
+                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_mm"), cmn.TypeS.Str).ToString.PadLeft(2, " "c), prtx + 7.8 + 10, prty + 2.8 + 8, 11, 0.5, 0.5)      '受付日
+                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_dd"), cmn.TypeS.Str).ToString.PadLeft(2, " "c), prtx + 8.9 + 10, prty + 2.8 + 8, 11, 0.5, 0.5)      '受付日
             End If
 
             If dsrow("haitatu_print_kbn").ToString = "1" Then
@@ -755,7 +755,7 @@ Public Class Cpt_A5_laser_tyaku_a4
             dis_mot = ""
             ' The same lcd value is printed in three places on the left part and once more on the
             ' right.
-            dis_mot = cmn.BlankCheckValue(dsrow("lcd"), cmn.TypeS.str_type)
+            dis_mot = cmn.BlankCheckValue(dsrow("lcd"), cmn.TypeS.Str)
             '発送先内
             cClass.stringLT(dis_mot, prtx + 6.6, prty + 5.45, 10, 1, 0.3)      'LCD
             '発送先下
@@ -775,27 +775,27 @@ Public Class Cpt_A5_laser_tyaku_a4
 
             ' From x = 11.5 on, the right half of the label repeats the recipient and sender in
             ' its own layout.
-            cClass.stringLC("TEL." & cmn.BlankCheckValue(dsrow("todoke_tel"), cmn.TypeS.str_type), prtx + 11.5, prty + 0.7, 12, 3.5, 0.5)      '届先TEL最上部
+            cClass.stringLC("TEL." & cmn.BlankCheckValue(dsrow("todoke_tel"), cmn.TypeS.Str), prtx + 11.5, prty + 0.7, 12, 3.5, 0.5)      '届先TEL最上部
 
             dis_mot = ""
-            If cmn.BlankCheckValue(dsrow("todoke_zip"), cmn.TypeS.str_type) = "" Then
+            If cmn.BlankCheckValue(dsrow("todoke_zip"), cmn.TypeS.Str) = "" Then
                 dis_mot = ""
             Else
-                dis_mot = "〒" & Mid(cmn.BlankCheckValue(dsrow("todoke_zip"), cmn.TypeS.str_type), 1, 3) + "-" + Mid(cmn.BlankCheckValue(dsrow("todoke_zip"), cmn.TypeS.str_type), 4)
+                dis_mot = "〒" & Mid(cmn.BlankCheckValue(dsrow("todoke_zip"), cmn.TypeS.Str), 1, 3) + "-" + Mid(cmn.BlankCheckValue(dsrow("todoke_zip"), cmn.TypeS.Str), 4)
             End If
             cClass.stringLC(dis_mot, prtx + 11.5, prty + 1.1, 11, 3.5, 0.5)      '届先郵便番号
 
             dis_mot = ""
-            dis_mot = cmn.BlankCheckValue(dsrow("todoke_add1"), cmn.TypeS.str_type) + vbCrLf + cmn.BlankCheckValue(dsrow("todoke_add2"), cmn.TypeS.str_type)
+            dis_mot = cmn.BlankCheckValue(dsrow("todoke_add1"), cmn.TypeS.Str) + vbCrLf + cmn.BlankCheckValue(dsrow("todoke_add2"), cmn.TypeS.Str)
             cClass.stringLT(dis_mot, prtx + 11.5, prty + 1.5, 12, 3.5, 2)      '届先住所1・2
 
             dis_mot = ""
-            dis_mot = cmn.BlankCheckValue(dsrow("todoke_name2"), cmn.TypeS.str_type)
+            dis_mot = cmn.BlankCheckValue(dsrow("todoke_name2"), cmn.TypeS.Str)
             cClass.stringLT(dis_mot, prtx + 11.5, prty + 3.5, 12, 3.5, 0.6)      '届先社名
 
             dis_mot = ""
-            dis_mot = cmn.BlankCheckValue(dsrow("todoke_name"), cmn.TypeS.str_type) + " "
-            Select Case cmn.BlankCheckValue(dsrow("todoke_keisyo"), cmn.TypeS.str_type)
+            dis_mot = cmn.BlankCheckValue(dsrow("todoke_name"), cmn.TypeS.Str) + " "
+            Select Case cmn.BlankCheckValue(dsrow("todoke_keisyo"), cmn.TypeS.Str)
                 Case "001"
                     dis_mot += "様"
                 Case "002"
@@ -813,29 +813,29 @@ Public Class Cpt_A5_laser_tyaku_a4
 
                 Select Case dsrow("irai_print_kbn").ToString
                     Case "1"
-                        cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("irai_tel"), cmn.TypeS.str_type), prtx + 11.9, prty + 4.8, 12, 2.2, 0.5)      '発送先TEL
+                        cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("irai_tel"), cmn.TypeS.Str), prtx + 11.9, prty + 4.8, 12, 2.2, 0.5)      '発送先TEL
 
-                        If cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.str_type) = "" Then
+                        If cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.Str) = "" Then
                             dis_mot = ""
                         Else
-                            dis_mot = "〒" & Mid(cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.str_type), 1, 3) + "-" + Mid(cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.str_type), 4)
+                            dis_mot = "〒" & Mid(cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.Str), 1, 3) + "-" + Mid(cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.Str), 4)
                         End If
                         cClass.stringLT(dis_mot, prtx + 11.9 + 2.4, prty + 4.8, 12, 1.2, 0.5)      '発送先郵便番号
 
-                        dis_mot = cmn.BlankCheckValue(dsrow("irai_add1"), cmn.TypeS.str_type)
-                        If cmn.BlankCheckValue(dsrow("irai_add2"), cmn.TypeS.str_type).ToString <> "" Then
-                            dis_mot += vbCrLf + cmn.BlankCheckValue(dsrow("irai_add2"), cmn.TypeS.str_type)
+                        dis_mot = cmn.BlankCheckValue(dsrow("irai_add1"), cmn.TypeS.Str)
+                        If cmn.BlankCheckValue(dsrow("irai_add2"), cmn.TypeS.Str).ToString <> "" Then
+                            dis_mot += vbCrLf + cmn.BlankCheckValue(dsrow("irai_add2"), cmn.TypeS.Str)
                         End If
-                        If cmn.BlankCheckValue(dsrow("irai_name2"), cmn.TypeS.str_type).ToString <> "" Then
+                        If cmn.BlankCheckValue(dsrow("irai_name2"), cmn.TypeS.Str).ToString <> "" Then
                             cClass.stringLT(dis_mot, prtx + 11.9, prty + 5.1, 11, 6, 0.7)      '発送先住所1・2
                         Else
                             cClass.stringLT(dis_mot, prtx + 11.9, prty + 5.1, 11, 6, 1.1)      '発送先住所1・2
                         End If
-                        dis_mot = cmn.BlankCheckValue(dsrow("irai_name2"), cmn.TypeS.str_type)
+                        dis_mot = cmn.BlankCheckValue(dsrow("irai_name2"), cmn.TypeS.Str)
                         cClass.stringLT(dis_mot, prtx + 11.9, prty + 5.8, 11, 6, 0.4)      '発送先社名
 
-                        dis_mot = cmn.BlankCheckValue(dsrow("irai_name"), cmn.TypeS.str_type) + " "
-                        Select Case cmn.BlankCheckValue(dsrow("irai_keisyo"), cmn.TypeS.str_type)
+                        dis_mot = cmn.BlankCheckValue(dsrow("irai_name"), cmn.TypeS.Str) + " "
+                        Select Case cmn.BlankCheckValue(dsrow("irai_keisyo"), cmn.TypeS.Str)
                             Case "001"
                                 dis_mot += "様"
                             Case "002"
@@ -849,55 +849,55 @@ Public Class Cpt_A5_laser_tyaku_a4
 
                     Case "2"
 
-                        cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("company_tel"), cmn.TypeS.str_type), prtx + 11.9, prty + 4.8, 12, 2.2, 0.5)      '発送先TEL
+                        cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("company_tel"), cmn.TypeS.Str), prtx + 11.9, prty + 4.8, 12, 2.2, 0.5)      '発送先TEL
 
-                        If cmn.BlankCheckValue(dsrow("company_zip"), cmn.TypeS.str_type) = "" Then
+                        If cmn.BlankCheckValue(dsrow("company_zip"), cmn.TypeS.Str) = "" Then
                             dis_mot = ""
                         Else
-                            dis_mot = "〒" & Mid(cmn.BlankCheckValue(dsrow("company_zip"), cmn.TypeS.str_type), 1, 3) + "-" + Mid(cmn.BlankCheckValue(dsrow("company_zip"), cmn.TypeS.str_type), 4)
+                            dis_mot = "〒" & Mid(cmn.BlankCheckValue(dsrow("company_zip"), cmn.TypeS.Str), 1, 3) + "-" + Mid(cmn.BlankCheckValue(dsrow("company_zip"), cmn.TypeS.Str), 4)
                         End If
                         cClass.stringLT(dis_mot, prtx + 11.9 + 2.4, prty + 4.8, 12, 1.2, 0.5)      '発送先郵便番号
 
-                        dis_mot = cmn.BlankCheckValue(dsrow("company_add1"), cmn.TypeS.str_type)
-                        If cmn.BlankCheckValue(dsrow("company_add2"), cmn.TypeS.str_type).ToString <> "" Then
-                            dis_mot += vbCrLf + cmn.BlankCheckValue(dsrow("company_add2"), cmn.TypeS.str_type)
+                        dis_mot = cmn.BlankCheckValue(dsrow("company_add1"), cmn.TypeS.Str)
+                        If cmn.BlankCheckValue(dsrow("company_add2"), cmn.TypeS.Str).ToString <> "" Then
+                            dis_mot += vbCrLf + cmn.BlankCheckValue(dsrow("company_add2"), cmn.TypeS.Str)
                         End If
-                        If cmn.BlankCheckValue(dsrow("company_name"), cmn.TypeS.str_type).ToString <> "" Then
+                        If cmn.BlankCheckValue(dsrow("company_name"), cmn.TypeS.Str).ToString <> "" Then
                             cClass.stringLT(dis_mot, prtx + 11.9, prty + 5.1, 11, 6, 0.7)      '発送先住所1・2
                         Else
                             cClass.stringLT(dis_mot, prtx + 11.9, prty + 5.1, 11, 6, 1.1)      '発送先住所1・2
                         End If
-                        dis_mot = cmn.BlankCheckValue(dsrow("company_name"), cmn.TypeS.str_type)
+                        dis_mot = cmn.BlankCheckValue(dsrow("company_name"), cmn.TypeS.Str)
                         cClass.stringLT(dis_mot, prtx + 11.9, prty + 5.8, 11, 6, 0.4)      '発送先社名
 
-                        dis_mot = cmn.BlankCheckValue(dsrow("daihyo_name"), cmn.TypeS.str_type) + " "
+                        dis_mot = cmn.BlankCheckValue(dsrow("daihyo_name"), cmn.TypeS.Str) + " "
                         cClass.stringLT(dis_mot, prtx + 11.9, prty + 6.2, 11, 6, 0.5)      '発送先名
                 End Select
 
             Else
-                cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("irai_tel"), cmn.TypeS.str_type), prtx + 11.9, prty + 4.8, 12, 2.2, 0.5)      '発送先TEL
+                cClass.stringLT("TEL." & cmn.BlankCheckValue(dsrow("irai_tel"), cmn.TypeS.Str), prtx + 11.9, prty + 4.8, 12, 2.2, 0.5)      '発送先TEL
 
-                If cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.str_type) = "" Then
+                If cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.Str) = "" Then
                     dis_mot = ""
                 Else
-                    dis_mot = "〒" & Mid(cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.str_type), 1, 3) + "-" + Mid(cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.str_type), 4)
+                    dis_mot = "〒" & Mid(cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.Str), 1, 3) + "-" + Mid(cmn.BlankCheckValue(dsrow("irai_zip"), cmn.TypeS.Str), 4)
                 End If
                 cClass.stringLT(dis_mot, prtx + 11.9 + 2.4, prty + 4.8, 12, 1.2, 0.5)      '発送先郵便番号
 
-                dis_mot = cmn.BlankCheckValue(dsrow("irai_add1"), cmn.TypeS.str_type)
-                If cmn.BlankCheckValue(dsrow("irai_add2"), cmn.TypeS.str_type).ToString <> "" Then
-                    dis_mot += vbCrLf + cmn.BlankCheckValue(dsrow("irai_add2"), cmn.TypeS.str_type)
+                dis_mot = cmn.BlankCheckValue(dsrow("irai_add1"), cmn.TypeS.Str)
+                If cmn.BlankCheckValue(dsrow("irai_add2"), cmn.TypeS.Str).ToString <> "" Then
+                    dis_mot += vbCrLf + cmn.BlankCheckValue(dsrow("irai_add2"), cmn.TypeS.Str)
                 End If
-                If cmn.BlankCheckValue(dsrow("irai_name2"), cmn.TypeS.str_type).ToString <> "" Then
+                If cmn.BlankCheckValue(dsrow("irai_name2"), cmn.TypeS.Str).ToString <> "" Then
                     cClass.stringLT(dis_mot, prtx + 11.9, prty + 5.1, 11, 6, 0.7)      '発送先住所1・2
                 Else
                     cClass.stringLT(dis_mot, prtx + 11.9, prty + 5.1, 11, 6, 1.1)      '発送先住所1・2
                 End If
-                dis_mot = cmn.BlankCheckValue(dsrow("irai_name2"), cmn.TypeS.str_type)
+                dis_mot = cmn.BlankCheckValue(dsrow("irai_name2"), cmn.TypeS.Str)
                 cClass.stringLT(dis_mot, prtx + 11.9, prty + 5.8, 11, 6, 0.4)      '発送先社名
 
-                dis_mot = cmn.BlankCheckValue(dsrow("irai_name"), cmn.TypeS.str_type) + " "
-                Select Case cmn.BlankCheckValue(dsrow("irai_keisyo"), cmn.TypeS.str_type)
+                dis_mot = cmn.BlankCheckValue(dsrow("irai_name"), cmn.TypeS.Str) + " "
+                Select Case cmn.BlankCheckValue(dsrow("irai_keisyo"), cmn.TypeS.Str)
                     Case "001"
                         dis_mot += "様"
                     Case "002"
@@ -912,30 +912,30 @@ Public Class Cpt_A5_laser_tyaku_a4
 
             '品名
             dis_mot = ""
-            If dsrow("print_flg1").ToString = "1" Then dis_mot = cmn.BlankCheckValue(cmn.BlankCheckValue(dsrow("syohin_name1"), cmn.TypeS.str_type) & IIf(cmn.BlankCheckValue(dsrow("Syohin_su1"), cmn.TypeS.int_type) = 0, "", " × " & cmn.BlankCheckValue(dsrow("Syohin_su1"), cmn.TypeS.int_type).ToString), cmn.TypeS.str_type)
+            If dsrow("print_flg1").ToString = "1" Then dis_mot = cmn.BlankCheckValue(cmn.BlankCheckValue(dsrow("syohin_name1"), cmn.TypeS.Str) & IIf(cmn.BlankCheckValue(dsrow("Syohin_su1"), cmn.TypeS.Num) = 0, "", " × " & cmn.BlankCheckValue(dsrow("Syohin_su1"), cmn.TypeS.Num).ToString), cmn.TypeS.Str)
             If dsrow("print_flg2").ToString = "1" Then
                 If dis_mot <> "" Then
                     dis_mot += vbCrLf
                 End If
-                dis_mot += cmn.BlankCheckValue(cmn.BlankCheckValue(dsrow("syohin_name2"), cmn.TypeS.str_type) & IIf(cmn.BlankCheckValue(dsrow("Syohin_su2"), cmn.TypeS.int_type) = 0, "", " × " & cmn.BlankCheckValue(dsrow("Syohin_su2"), cmn.TypeS.int_type).ToString), cmn.TypeS.str_type)
+                dis_mot += cmn.BlankCheckValue(cmn.BlankCheckValue(dsrow("syohin_name2"), cmn.TypeS.Str) & IIf(cmn.BlankCheckValue(dsrow("Syohin_su2"), cmn.TypeS.Num) = 0, "", " × " & cmn.BlankCheckValue(dsrow("Syohin_su2"), cmn.TypeS.Num).ToString), cmn.TypeS.Str)
             End If
             If dsrow("print_flg3").ToString = "1" Then
                 If dis_mot <> "" Then
                     dis_mot += vbCrLf
                 End If
-                dis_mot += cmn.BlankCheckValue(cmn.BlankCheckValue(dsrow("syohin_name3"), cmn.TypeS.str_type) & IIf(cmn.BlankCheckValue(dsrow("Syohin_su3"), cmn.TypeS.int_type) = 0, "", " × " & cmn.BlankCheckValue(dsrow("Syohin_su3"), cmn.TypeS.int_type).ToString), cmn.TypeS.str_type)
+                dis_mot += cmn.BlankCheckValue(cmn.BlankCheckValue(dsrow("syohin_name3"), cmn.TypeS.Str) & IIf(cmn.BlankCheckValue(dsrow("Syohin_su3"), cmn.TypeS.Num) = 0, "", " × " & cmn.BlankCheckValue(dsrow("Syohin_su3"), cmn.TypeS.Num).ToString), cmn.TypeS.Str)
             End If
 
             cClass.stringLT(dis_mot, prtx + 11.9, prty + 6.7, 8, 5.6, 0.5)      '品名
 
             dis_mot = ""
             If dsrow("tekiyo_print_kbn").ToString = "1" Then
-                dis_mot = cmn.BlankCheckValue(dsrow("tekiyo"), cmn.TypeS.str_type)
+                dis_mot = cmn.BlankCheckValue(dsrow("tekiyo"), cmn.TypeS.Str)
                 cClass.stringLT(dis_mot, prtx + 11.9, prty + 7.2, 8, 5.6, 0.2)      '摘要
             End If
             dis_mot = ""
             If dsrow("nosi_print_kbn").ToString = "1" Then
-                dis_mot = cmn.BlankCheckValue(dsrow("nosi"), cmn.TypeS.str_type)
+                dis_mot = cmn.BlankCheckValue(dsrow("nosi"), cmn.TypeS.Str)
                 cClass.stringLT(dis_mot, prtx + 11.9, prty + 7.4, 8, 5.6, 0.2)      '熨斗
             End If
 
@@ -956,9 +956,9 @@ Public Class Cpt_A5_laser_tyaku_a4
             End If
 
             If dsrow("ukedt_print_kbn").ToString = "1" Then
-                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_yy"), cmn.TypeS.str_type).ToString.PadLeft(4, " "c).Substring(2, 2), prtx + 6.8 + 10, prty + 1.4, 11, 0.5, 0.5)      '受付日
-                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_mm"), cmn.TypeS.str_type).ToString.PadLeft(2, " "c), prtx + 7.8 + 10, prty + 1.4, 11, 0.5, 0.5)      '受付日
-                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_dd"), cmn.TypeS.str_type).ToString.PadLeft(2, " "c), prtx + 8.8 + 10, prty + 1.4, 11, 0.5, 0.5)      '受付日
+                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_yy"), cmn.TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), prtx + 6.8 + 10, prty + 1.4, 11, 0.5, 0.5)      '受付日
+                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_mm"), cmn.TypeS.Str).ToString.PadLeft(2, " "c), prtx + 7.8 + 10, prty + 1.4, 11, 0.5, 0.5)      '受付日
+                cClass.stringLT(cmn.BlankCheckValue(dsrow("ukedt_dd"), cmn.TypeS.Str).ToString.PadLeft(2, " "c), prtx + 8.8 + 10, prty + 1.4, 11, 0.5, 0.5)      '受付日
             End If
 
             If dsrow("haitatu_print_kbn").ToString = "1" Then
@@ -1019,7 +1019,7 @@ Public Class Cpt_A5_laser_tyaku_a4
             End Select
 
             dis_mot = ""
-            dis_mot = cmn.BlankCheckValue(dsrow("lcd"), cmn.TypeS.str_type)
+            dis_mot = cmn.BlankCheckValue(dsrow("lcd"), cmn.TypeS.Str)
 
             '発送先内
             cClass.stringLT(dis_mot, prtx + 18.8, prty + 2.55, 7, 1, 0.3)      'LCD

@@ -224,20 +224,20 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                     ' whatever rows were already added and skips the rest.
                     For Each dr As DataRow In dsiniFix.Tables(0).Rows
 
-                        If BlankCheckValue(dr.Item("prtno"), TypeS.Sstring).ToString() = "242" Then
+                        If BlankCheckValue(dr.Item("prtno"), TypeS.Str).ToString() = "242" Then
 
                             Dim data(9) As String
 
-                            data(0) = BlankCheckValue(dr.Item("prtno"), TypeS.Sstring).ToString()
-                            data(1) = BlankCheckValue(dr.Item("x"), TypeS.Sstring).ToString()
-                            data(2) = BlankCheckValue(dr.Item("y"), TypeS.Sstring).ToString()
-                            data(3) = BlankCheckValue(dr.Item("x1"), TypeS.Sstring).ToString()
-                            data(4) = BlankCheckValue(dr.Item("y1"), TypeS.Sstring).ToString()
-                            data(5) = BlankCheckValue(dr.Item("wid"), TypeS.Sstring).ToString()
-                            data(6) = BlankCheckValue(dr.Item("heig"), TypeS.Sstring).ToString()
-                            data(7) = BlankCheckValue(dr.Item("syurui"), TypeS.Sstring).ToString()
-                            data(8) = BlankCheckValue(dr.Item("moji"), TypeS.Sstring).ToString()
-                            data(9) = BlankCheckValue(dr.Item("mojisize"), TypeS.Sstring).ToString()
+                            data(0) = BlankCheckValue(dr.Item("prtno"), TypeS.Str).ToString()
+                            data(1) = BlankCheckValue(dr.Item("x"), TypeS.Str).ToString()
+                            data(2) = BlankCheckValue(dr.Item("y"), TypeS.Str).ToString()
+                            data(3) = BlankCheckValue(dr.Item("x1"), TypeS.Str).ToString()
+                            data(4) = BlankCheckValue(dr.Item("y1"), TypeS.Str).ToString()
+                            data(5) = BlankCheckValue(dr.Item("wid"), TypeS.Str).ToString()
+                            data(6) = BlankCheckValue(dr.Item("heig"), TypeS.Str).ToString()
+                            data(7) = BlankCheckValue(dr.Item("syurui"), TypeS.Str).ToString()
+                            data(8) = BlankCheckValue(dr.Item("moji"), TypeS.Str).ToString()
+                            data(9) = BlankCheckValue(dr.Item("mojisize"), TypeS.Str).ToString()
 
                             fixprintdata.Add(data)
 
@@ -359,7 +359,7 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
 
                 Dim brcd As String
                 'バーコード
-                If BlankCheckValue(dr("siwake_cd").ToString(), TypeS.Sstring) = "" Then
+                If BlankCheckValue(dr("siwake_cd").ToString(), TypeS.Str) = "" Then
                     brcd = ""
                 Else
                     ' This drops the first character of siwake_cd and keeps the next six. A code
@@ -405,16 +405,16 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                 st = ""
 
                 '出荷先TEL
-                list.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Sstring), dp2 + 1.6, dp1 + 1.7, 12, 3.5, 0.5)
-                list.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Sstring), dp2 + 1.6, dp1 + 1.65 + 8, 10, 2.2, 0.5)
-                list.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Sstring), dp2 + 1.6 + 10, dp1 + 1.65 + 8, 10, 2.2, 0.5)
+                list.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str), dp2 + 1.6, dp1 + 1.7, 12, 3.5, 0.5)
+                list.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str), dp2 + 1.6, dp1 + 1.65 + 8, 10, 2.2, 0.5)
+                list.stringLT("TEL." + BlankCheckValue(dr("todoke_tel"), TypeS.Str), dp2 + 1.6 + 10, dp1 + 1.65 + 8, 10, 2.2, 0.5)
                 '出荷先〒
-                If BlankCheckValue(dr("todoke_zip"), TypeS.Sstring) = "" Then
+                If BlankCheckValue(dr("todoke_zip"), TypeS.Str) = "" Then
                     st = ""
                 Else
                     ' Mid(…, 4) returns "" past the end, so "1234567" prints as "〒123-4567" and a
                     ' two-character zip prints as "〒12-".
-                    st = "〒" + Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Sstring), 1, 3) + "-" + Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Sstring), 4)
+                    st = "〒" + Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 4)
                 End If
                 list.stringLT(st, dp2 + 1.6, dp1 + 2.15, 12, 3.5, 0.4)
                 list.stringLT(st, dp2 + 4.15, dp1 + 1.65 + 8, 10, 1, 0.4)
@@ -422,23 +422,23 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
 
                 '出荷先住所
                 'ビル名も印刷するため住所形式変更
-                st = BlankCheckValue(dr("todoke_add1"), TypeS.Sstring) & vbCrLf & BlankCheckValue(dr("todoke_add2"), TypeS.Sstring)
+                st = BlankCheckValue(dr("todoke_add1"), TypeS.Str) & vbCrLf & BlankCheckValue(dr("todoke_add2"), TypeS.Str)
 
                 list.stringLT(st, dp2 + 1.6, dp1 + 2.55, 11, 3.5, 1.6)
                 list.stringLT(st, dp2 + 1.6, dp1 + 1.95 + 8, 10, 3.5, 0.75)
                 list.stringLT(st, dp2 + 1.6 + 10, dp1 + 1.95 + 8, 10, 3.5, 0.75)
 
                 '出荷先会社名
-                st = BlankCheckValue(dr("todoke_name2"), TypeS.Sstring)
+                st = BlankCheckValue(dr("todoke_name2"), TypeS.Str)
                 list.stringLT(st, dp2 + 1.6, dp1 + 4.15, 12, 3.5, 0.6)
                 list.stringLT(st, dp2 + 1.6, dp1 + 2.7 + 8, 10, 3.5, 0.4)
                 list.stringLT(st, dp2 + 1.6 + 10, dp1 + 2.7 + 8, 10, 3.5, 0.4)
 
                 '出荷先名前
-                st = BlankCheckValue(dr("todoke_name"), TypeS.Sstring) + " "
+                st = BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
                 ' Honorific codes: 001 is 様, 002 is 御中, 003 is 先生, and any other value falls back
                 ' to 様.
-                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Sstring)
+                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         st = st + "様"
                     Case "002"
@@ -463,22 +463,22 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                     '依頼人＝出荷先
                     Select Case dr("irai_print_kbn").ToString()
                         Case "1"    '出荷元TELあり
-                            list.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Sstring), dp2 + 1.94, dp1 + 5.4, 11, 3.2, 0.3)
-                            list.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Sstring), dp2 + 1.85, dp1 + 4.25 + 7.4, 11, 2, 0.3)
-                            list.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Sstring), dp2 + 1.85 + 10, dp1 + 4.23 + 7.4, 11, 2, 0.3)
+                            list.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), dp2 + 1.94, dp1 + 5.4, 11, 3.2, 0.3)
+                            list.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), dp2 + 1.85, dp1 + 4.25 + 7.4, 11, 2, 0.3)
+                            list.stringLT("TEL." + BlankCheckValue(dr("irai_tel"), TypeS.Str), dp2 + 1.85 + 10, dp1 + 4.23 + 7.4, 11, 2, 0.3)
                         Case "2"    '当社ＴＥＬあり
-                            list.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Sstring), dp2 + 1.94, dp1 + 5.4, 11, 3.2, 0.3)
-                            list.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Sstring), dp2 + 1.85, dp1 + 4.25 + 7.4, 11, 2, 0.3)
-                            list.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Sstring), dp2 + 1.85 + 10, dp1 + 4.23 + 7.4, 11, 2, 0.3)
+                            list.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str), dp2 + 1.94, dp1 + 5.4, 11, 3.2, 0.3)
+                            list.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str), dp2 + 1.85, dp1 + 4.25 + 7.4, 11, 2, 0.3)
+                            list.stringLT("TEL." + BlankCheckValue(dr("company_tel"), TypeS.Str), dp2 + 1.85 + 10, dp1 + 4.23 + 7.4, 11, 2, 0.3)
                     End Select
 
                     '出荷元郵便券
                     Select Case dr("irai_print_kbn").ToString()
                         Case "1"        '出荷元
-                            If BlankCheckValue(dr("irai_zip"), TypeS.Sstring) = "" Then
+                            If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                                 st = ""
                             Else
-                                st = "〒" + Mid(BlankCheckValue(dr("irai_zip"), TypeS.Sstring), 1, 3) + "-" + Mid(BlankCheckValue(dr("irai_zip"), TypeS.Sstring), 4)
+                                st = "〒" + Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                             End If
                             list.stringLT(st, dp2 + 1.94, dp1 + 5.7, 11, 3.2, 0.3)
 
@@ -487,13 +487,13 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
 
                             '出荷元住所１．２
                             '住所を表示するように変更
-                            st = BlankCheckValue(dr("irai_add1"), TypeS.Sstring)
-                            If BlankCheckValue(dr("irai_add2"), TypeS.Sstring).ToString() <> "" Then
-                                st = st & vbCrLf & BlankCheckValue(dr("irai_add2"), TypeS.Sstring)
+                            st = BlankCheckValue(dr("irai_add1"), TypeS.Str)
+                            If BlankCheckValue(dr("irai_add2"), TypeS.Str).ToString() <> "" Then
+                                st = st & vbCrLf & BlankCheckValue(dr("irai_add2"), TypeS.Str)
                             End If
 
                             '会社名がある時
-                            If BlankCheckValue(dr("irai_name2"), TypeS.Sstring).ToString() <> "" Then
+                            If BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString() <> "" Then
                                 '住所２行用
                                 list.stringLT(st, dp2 + 1.94, dp1 + 6, 11, 3.2, 0.4)
 
@@ -510,15 +510,15 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
 
 
                             '出荷元会社名
-                            st = BlankCheckValue(dr("irai_name2"), TypeS.Sstring)
+                            st = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                             list.stringLT(st, dp2 + 1.94, dp1 + 6.4, 11, 6.5, 0.3)
 
                             list.stringLT(st, dp2 + 1.85, dp1 + 4.95 + 7.4, 11, 3.2, 0.2)
                             list.stringLT(st, dp2 + 1.85 + 10, dp1 + 4.93 + 7.4, 11, 3.2, 0.2)
 
                             '出荷元名前
-                            st = BlankCheckValue(dr("irai_name"), TypeS.Sstring) + " "
-                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Sstring)
+                            st = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                                 Case "001"
                                     st = st + "様"
                                 Case "002"
@@ -534,10 +534,10 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                             list.stringLT(st, dp2 + 1.85 + 10, dp1 + 5.13 + 7.4, 11, 3.2, 0.27)
 
                         Case "2"        '当社
-                            If BlankCheckValue(dr("company_zip"), TypeS.Sstring) = "" Then
+                            If BlankCheckValue(dr("company_zip"), TypeS.Str) = "" Then
                                 st = ""
                             Else
-                                st = "〒" + Mid(BlankCheckValue(dr("company_zip"), TypeS.Sstring), 1, 3) + "-" + Mid(BlankCheckValue(dr("company_zip"), TypeS.Sstring), 4)
+                                st = "〒" + Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 4)
                             End If
                             list.stringLT(st, dp2 + 1.94, dp1 + 5.7, 11, 3.2, 0.3)
 
@@ -545,13 +545,13 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                             list.stringLT(st, dp2 + 4.2 + 10, dp1 + 4.23 + 7.4, 11, 1, 0.3)
 
                             '当社住所１．２
-                            st = BlankCheckValue(dr("company_add1"), TypeS.Sstring)
-                            If BlankCheckValue(dr("company_add2"), TypeS.Sstring).ToString() <> "" Then
-                                st = st & vbCrLf & BlankCheckValue(dr("company_add2"), TypeS.Sstring)
+                            st = BlankCheckValue(dr("company_add1"), TypeS.Str)
+                            If BlankCheckValue(dr("company_add2"), TypeS.Str).ToString() <> "" Then
+                                st = st & vbCrLf & BlankCheckValue(dr("company_add2"), TypeS.Str)
                             End If
 
                             '会社名がある時
-                            If BlankCheckValue(dr("company_name"), TypeS.Sstring).ToString() <> "" Then
+                            If BlankCheckValue(dr("company_name"), TypeS.Str).ToString() <> "" Then
                                 '住所２行用
                                 list.stringLT(st, dp2 + 1.94, dp1 + 6, 11, 3.2, 0.4)
 
@@ -567,14 +567,14 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                             End If
 
                             '当社会社名
-                            st = BlankCheckValue(dr("company_name"), TypeS.Sstring)
+                            st = BlankCheckValue(dr("company_name"), TypeS.Str)
                             list.stringLT(st, dp2 + 1.94, dp1 + 6.4, 11, 6.5, 0.3)
 
                             list.stringLT(st, dp2 + 1.85, dp1 + 4.95 + 7.4, 11, 3.2, 0.2)
                             list.stringLT(st, dp2 + 1.85 + 10, dp1 + 4.93 + 7.4, 11, 3.2, 0.2)
 
                             '代表者名
-                            st = BlankCheckValue(dr("daihyo_name"), TypeS.Sstring) + " "
+                            st = BlankCheckValue(dr("daihyo_name"), TypeS.Str) + " "
                             list.stringLT(st, dp2 + 1.94, dp1 + 6.7, 11, 6.5, 0.3)
 
                             list.stringLT(st, dp2 + 1.85, dp1 + 5.15 + 7.4, 11, 3.2, 0.27)
@@ -586,15 +586,15 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
 
                     '出荷元
                     '出荷元TELあり
-                    list.stringLT("TEL." & BlankCheckValue(dr("irai_tel"), TypeS.Sstring), dp2 + 1.94, dp1 + 5.4, 11, 3.2, 0.3)
-                    list.stringLT("TEL." & BlankCheckValue(dr("irai_tel"), TypeS.Sstring), dp2 + 1.85, dp1 + 4.25 + 7.4, 11, 2, 0.27)
-                    list.stringLT("TEL." & BlankCheckValue(dr("irai_tel"), TypeS.Sstring), dp2 + 1.85 + 10, dp1 + 4.23 + 7.4, 11, 2, 0.27)
+                    list.stringLT("TEL." & BlankCheckValue(dr("irai_tel"), TypeS.Str), dp2 + 1.94, dp1 + 5.4, 11, 3.2, 0.3)
+                    list.stringLT("TEL." & BlankCheckValue(dr("irai_tel"), TypeS.Str), dp2 + 1.85, dp1 + 4.25 + 7.4, 11, 2, 0.27)
+                    list.stringLT("TEL." & BlankCheckValue(dr("irai_tel"), TypeS.Str), dp2 + 1.85 + 10, dp1 + 4.23 + 7.4, 11, 2, 0.27)
 
                     '--郵便番号--
-                    If BlankCheckValue(dr("irai_zip"), TypeS.Sstring) = "" Then
+                    If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                         st = ""
                     Else
-                        st = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Sstring), 1, 3) + "-" + Mid(BlankCheckValue(dr("irai_zip"), TypeS.Sstring), 4)
+                        st = "〒" & Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                     End If
                     list.stringLT(st, dp2 + 1.94, dp1 + 5.7, 11, 3.2, 0.3)
 
@@ -602,13 +602,13 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                     list.stringLT(st, dp2 + 4.2 + 10, dp1 + 4.23 + 7.4, 11, 1, 0.3)
 
                     '--住所１．２--
-                    st = BlankCheckValue(dr("irai_add1"), TypeS.Sstring)
-                    If BlankCheckValue(dr("irai_add2"), TypeS.Sstring).ToString() <> "" Then
-                        st = st & vbCrLf & BlankCheckValue(dr("irai_add2"), TypeS.Sstring)
+                    st = BlankCheckValue(dr("irai_add1"), TypeS.Str)
+                    If BlankCheckValue(dr("irai_add2"), TypeS.Str).ToString() <> "" Then
+                        st = st & vbCrLf & BlankCheckValue(dr("irai_add2"), TypeS.Str)
                     End If
 
                     '会社名がある時
-                    If BlankCheckValue(dr("irai_name2"), TypeS.Sstring).ToString() <> "" Then
+                    If BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString() <> "" Then
                         '住所２行用
                         list.stringLT(st, dp2 + 1.94, dp1 + 6, 11, 3.2, 0.4)
 
@@ -623,14 +623,14 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                         list.stringLT(st, dp2 + 1.85 + 10, dp1 + 4.51 + 7.4, 10, 3.2, 0.7)
                     End If
 
-                    st = BlankCheckValue(dr("irai_name2"), TypeS.Sstring)
+                    st = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                     list.stringLT(st, dp2 + 1.94, dp1 + 6.4, 11, 6.5, 0.3)
                     list.stringLT(st, dp2 + 1.85, dp1 + 4.95 + 7.4, 11, 3.2, 0.2)
                     list.stringLT(st, dp2 + 1.85 + 10, dp1 + 4.93 + 7.4, 11, 3.2, 0.2)
 
                     '--名前--
-                    st = BlankCheckValue(dr("irai_name"), TypeS.Sstring) + " "
-                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Sstring)
+                    st = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                         Case "001"
                             st = st + "様"
                         Case "002"
@@ -654,20 +654,20 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                 ' quantity is 0, and items are joined by line breaks with no leading break.
                 ' print_flg1 is not defaulted by the query, so a missing product master row for
                 ' item 1 leaves it unprinted.
-                If dr("print_flg1").ToString() = "1" Then st = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Sstring) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Sinteger) = 0, "", " × " + BlankCheckValue(dr("Syohin_su1"), TypeS.Sinteger).ToString()), TypeS.Sstring)
+                If dr("print_flg1").ToString() = "1" Then st = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " + BlankCheckValue(dr("Syohin_su1"), TypeS.Num).ToString()), TypeS.Str)
 
                 If dr("print_flg2").ToString() = "1" Then
                     If st <> "" Then
                         st = st + vbCrLf
                     End If
-                    st = st + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Sstring) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Sinteger) = 0, "", " × " + BlankCheckValue(dr("Syohin_su2"), TypeS.Sinteger).ToString()), TypeS.Sstring)
+                    st = st + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " + BlankCheckValue(dr("Syohin_su2"), TypeS.Num).ToString()), TypeS.Str)
                 End If
 
                 If dr("print_flg3").ToString() = "1" Then
                     If st <> "" Then
                         st = st + vbCrLf
                     End If
-                    st = st + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Sstring) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Sinteger) = 0, "", " × " + BlankCheckValue(dr("Syohin_su3"), TypeS.Sinteger).ToString()), TypeS.Sstring)
+                    st = st + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " + BlankCheckValue(dr("Syohin_su3"), TypeS.Num).ToString()), TypeS.Str)
                 End If
                 list.stringLT(st, dp2 + 1.94, dp1 + 7.05, 10, 6.5, 0.55)
 
@@ -679,19 +679,19 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                 ' The note (tekiyo) and the noshi text are drawn only in the upper part, not in
                 ' the two lower copies.
                 If dr("tekiyo_print_kbn").ToString() = "1" Then
-                    st = BlankCheckValue(dr("tekiyo"), TypeS.Sstring)
+                    st = BlankCheckValue(dr("tekiyo"), TypeS.Str)
                     list.stringLT(st, dp2 + 1.94, dp1 + 7.6, 10, 3, 0.5)
                 End If
 
                 st = ""
                 If dr("nosi_print_kbn").ToString() = "1" Then
-                    st = BlankCheckValue(dr("nosi"), TypeS.Sstring)
+                    st = BlankCheckValue(dr("nosi"), TypeS.Str)
                     list.stringLT(st, dp2 + 1.94, dp1 + 8.1, 10, 3, 0.5)
                 End If
 
                 ' toiawase must be at least 12 characters, or Substring(8, 4) throws. The text is
                 ' split 4-4-4, so "111111111111" reads "1111-1111-1111".
-                Dim toiawase As String = BlankCheckValue(dr("toiawase"), TypeS.Sstring)
+                Dim toiawase As String = BlankCheckValue(dr("toiawase"), TypeS.Str)
                 'バーコード
                 If toiawase <> "" Then
 
@@ -716,17 +716,17 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                 If dr("ukedt_print_kbn").ToString() = "1" Then
                     ' PadLeft(4) then Substring(2, 2) keeps the last two digits of a four-digit
                     ' year. The padding keeps Substring from throwing when the value is short.
-                    list.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Sstring).ToString().PadLeft(4, " ").Substring(2, 2), dp2 + 7 + 0, dp1 + 2.33, 11, 0.5, 0.5)
-                    list.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Sstring).ToString().PadLeft(2, " "), dp2 + 8, dp1 + 2.33, 11, 0.5, 0.5)
-                    list.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Sstring).ToString().PadLeft(2, " "), dp2 + 9, dp1 + 2.33, 11, 0.5, 0.5)
+                    list.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString().PadLeft(4, " ").Substring(2, 2), dp2 + 7 + 0, dp1 + 2.33, 11, 0.5, 0.5)
+                    list.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString().PadLeft(2, " "), dp2 + 8, dp1 + 2.33, 11, 0.5, 0.5)
+                    list.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString().PadLeft(2, " "), dp2 + 9, dp1 + 2.33, 11, 0.5, 0.5)
 
-                    list.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Sstring).ToString().PadLeft(4, " ").Substring(2, 2), dp2 + 7.2, dp1 + 2.7 + 8, 11, 0.5, 0.5)
-                    list.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Sstring).ToString().PadLeft(2, " "), dp2 + 8.1, dp1 + 2.7 + 8, 11, 0.5, 0.5)
-                    list.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Sstring).ToString().PadLeft(2, " "), dp2 + 8.95, dp1 + 2.7 + 8, 11, 0.5, 0.5)
+                    list.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString().PadLeft(4, " ").Substring(2, 2), dp2 + 7.2, dp1 + 2.7 + 8, 11, 0.5, 0.5)
+                    list.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString().PadLeft(2, " "), dp2 + 8.1, dp1 + 2.7 + 8, 11, 0.5, 0.5)
+                    list.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString().PadLeft(2, " "), dp2 + 8.95, dp1 + 2.7 + 8, 11, 0.5, 0.5)
 
-                    list.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Sstring).ToString().PadLeft(4, " ").Substring(2, 2), dp2 + 7.2 + 10, dp1 + 2.75 + 8, 11, 0.5, 0.5)
-                    list.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Sstring).ToString().PadLeft(2, " "), dp2 + 8.1 + 10, dp1 + 2.75 + 8, 11, 0.5, 0.5)
-                    list.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Sstring).ToString().PadLeft(2, " "), dp2 + 9.2 + 10, dp1 + 2.75 + 8, 11, 0.5, 0.5)
+                    list.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString().PadLeft(4, " ").Substring(2, 2), dp2 + 7.2 + 10, dp1 + 2.75 + 8, 11, 0.5, 0.5)
+                    list.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString().PadLeft(2, " "), dp2 + 8.1 + 10, dp1 + 2.75 + 8, 11, 0.5, 0.5)
+                    list.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString().PadLeft(2, " "), dp2 + 9.2 + 10, dp1 + 2.75 + 8, 11, 0.5, 0.5)
                 End If
 
                 If dr("haitatu_print_kbn").ToString() = "1" Then
@@ -803,7 +803,7 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                 '左上枠内の電話番号「0570-01-9625」の上にある依頼者（受領証のTEL）の電話番号を出力
 
                 st = ""
-                st = BlankCheckValue(dr("lcd"), TypeS.Sstring)
+                st = BlankCheckValue(dr("lcd"), TypeS.Str)
 
                 list.stringLT(st, dp2 + 6.83, dp1 + 5.38, 10, 1, 0.3)
                 list.stringLT(st, dp2 + 9.55, dp1 + 8.15 + 5.2, 10, 1, 0.3)
@@ -822,29 +822,29 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                 'A5
                 '------------------------------
 
-                list.stringLC("TEL." & BlankCheckValue(dr("todoke_tel"), TypeS.Sstring), dp2 + 11.63, dp1 + 0.7, 12, 3.5, 0.5)
+                list.stringLC("TEL." & BlankCheckValue(dr("todoke_tel"), TypeS.Str), dp2 + 11.63, dp1 + 0.7, 12, 3.5, 0.5)
 
                 st = ""
-                If BlankCheckValue(dr("todoke_zip"), TypeS.Sstring) = "" Then
+                If BlankCheckValue(dr("todoke_zip"), TypeS.Str) = "" Then
                     st = ""
                 Else
-                    st = "〒" + Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Sstring), 1, 3) + "-" + Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Sstring), 4)
+                    st = "〒" + Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(dr("todoke_zip"), TypeS.Str), 4)
                 End If
                 list.stringLC(st, dp2 + 11.63, dp1 + 1.1, 11, 3.5, 0.5)
 
                 '住所１．２-------------------
                 '2020/05/22 改行を入れるように
-                st = BlankCheckValue(dr("todoke_add1"), TypeS.Sstring) & vbCrLf & BlankCheckValue(dr("todoke_add2"), TypeS.Sstring)
+                st = BlankCheckValue(dr("todoke_add1"), TypeS.Str) & vbCrLf & BlankCheckValue(dr("todoke_add2"), TypeS.Str)
                 list.stringLT(st, dp2 + 11.63, dp1 + 1.5, 12, 3.5, 2)
 
                 '会社名----------------------
                 st = ""
-                st = BlankCheckValue(dr("todoke_name2"), TypeS.Sstring)
+                st = BlankCheckValue(dr("todoke_name2"), TypeS.Str)
                 list.stringLT(st, dp2 + 11.63, dp1 + 3.5, 12, 3.5, 0.5)
 
                 st = ""
-                st = BlankCheckValue(dr("todoke_name"), TypeS.Sstring) + " "
-                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Sstring)
+                st = BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         st = st + "様"
                     Case "002"
@@ -862,30 +862,30 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                     '依頼人＝出荷先
                     Select Case dr("irai_print_kbn").ToString()
                         Case "1"
-                            list.stringLT("TEL." & BlankCheckValue(dr("irai_tel"), TypeS.Sstring), dp2 + 12, dp1 + 4.7, 12, 2.2, 0.4)
+                            list.stringLT("TEL." & BlankCheckValue(dr("irai_tel"), TypeS.Str), dp2 + 12, dp1 + 4.7, 12, 2.2, 0.4)
 
-                            If BlankCheckValue(dr("irai_zip"), TypeS.Sstring) = "" Then
+                            If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                                 st = ""
                             Else
-                                st = "〒" + Mid(BlankCheckValue(dr("irai_zip"), TypeS.Sstring), 1, 3) + "-" + Mid(BlankCheckValue(dr("irai_zip"), TypeS.Sstring), 4)
+                                st = "〒" + Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                             End If
                             list.stringLT(st, dp2 + 12, dp1 + 5, 12, 1.2, 0.4)
 
-                            st = BlankCheckValue(dr("irai_add1"), TypeS.Sstring)
-                            If BlankCheckValue(dr("irai_add2"), TypeS.Sstring).ToString() <> "" Then
-                                st = st + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Sstring)
+                            st = BlankCheckValue(dr("irai_add1"), TypeS.Str)
+                            If BlankCheckValue(dr("irai_add2"), TypeS.Str).ToString() <> "" Then
+                                st = st + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                             End If
-                            If BlankCheckValue(dr("irai_name2"), TypeS.Sstring).ToString() <> "" Then
+                            If BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString() <> "" Then
                                 list.stringLT(st, dp2 + 12, dp1 + 5.33, 11, 6, 0.6)
                             Else
                                 list.stringLT(st, dp2 + 12, dp1 + 5.33, 11, 6, 0.9)
                             End If
 
-                            st = BlankCheckValue(dr("irai_name2"), TypeS.Sstring)
+                            st = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                             list.stringLT(st, dp2 + 12, dp1 + 5.9, 11, 6, 0.3)
 
-                            st = BlankCheckValue(dr("irai_name"), TypeS.Sstring) + " "
-                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Sstring)
+                            st = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                                 Case "001"
                                     st = st + "様"
                                 Case "002"
@@ -898,57 +898,57 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                             list.stringLT(st, dp2 + 12, dp1 + 6.19, 11, 6, 0.35)
 
                         Case "2"
-                            list.stringLT("TEL." & BlankCheckValue(dr("company_tel"), TypeS.Sstring), dp2 + 12, dp1 + 4.7, 12, 2.2, 0.4)
+                            list.stringLT("TEL." & BlankCheckValue(dr("company_tel"), TypeS.Str), dp2 + 12, dp1 + 4.7, 12, 2.2, 0.4)
 
-                            If BlankCheckValue(dr("company_zip"), TypeS.Sstring) = "" Then
+                            If BlankCheckValue(dr("company_zip"), TypeS.Str) = "" Then
                                 st = ""
                             Else
-                                st = "〒" + Mid(BlankCheckValue(dr("company_zip"), TypeS.Sstring), 1, 3) + "-" + Mid(BlankCheckValue(dr("company_zip"), TypeS.Sstring), 4)
+                                st = "〒" + Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(dr("company_zip"), TypeS.Str), 4)
                             End If
                             list.stringLT(st, dp2 + 12, dp1 + 5, 12, 1.2, 0.4)
 
-                            st = BlankCheckValue(dr("company_add1"), TypeS.Sstring)
-                            If BlankCheckValue(dr("company_add2"), TypeS.Sstring).ToString() <> "" Then
-                                st = st + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Sstring)
+                            st = BlankCheckValue(dr("company_add1"), TypeS.Str)
+                            If BlankCheckValue(dr("company_add2"), TypeS.Str).ToString() <> "" Then
+                                st = st + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Str)
                             End If
-                            If BlankCheckValue(dr("company_name"), TypeS.Sstring).ToString() <> "" Then
+                            If BlankCheckValue(dr("company_name"), TypeS.Str).ToString() <> "" Then
                                 list.stringLT(st, dp2 + 12, dp1 + 5.33, 11, 6, 0.6)
                             Else
                                 list.stringLT(st, dp2 + 12, dp1 + 5.33, 11, 6, 0.9)
                             End If
 
-                            st = BlankCheckValue(dr("company_name"), TypeS.Sstring)
+                            st = BlankCheckValue(dr("company_name"), TypeS.Str)
                             list.stringLT(st, dp2 + 12, dp1 + 5.9, 11, 6, 0.3)
 
-                            st = BlankCheckValue(dr("daihyo_name"), TypeS.Sstring) + " "
+                            st = BlankCheckValue(dr("daihyo_name"), TypeS.Str) + " "
                             list.stringLT(st, dp2 + 12, dp1 + 6.19, 11, 6, 0.35)
                     End Select
                 Else
                     '依頼人と出荷先異なる時
-                    list.stringLT("TEL." & BlankCheckValue(dr("irai_tel"), TypeS.Sstring), dp2 + 12, dp1 + 4.7, 12, 2.2, 0.4)
+                    list.stringLT("TEL." & BlankCheckValue(dr("irai_tel"), TypeS.Str), dp2 + 12, dp1 + 4.7, 12, 2.2, 0.4)
 
-                    If BlankCheckValue(dr("irai_zip"), TypeS.Sstring) = "" Then
+                    If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                         st = ""
                     Else
-                        st = "〒" + Mid(BlankCheckValue(dr("irai_zip"), TypeS.Sstring), 1, 3) + "-" + Mid(BlankCheckValue(dr("irai_zip"), TypeS.Sstring), 4)
+                        st = "〒" + Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(dr("irai_zip"), TypeS.Str), 4)
                     End If
                     list.stringLT(st, dp2 + 12, dp1 + 5, 12, 1.2, 0.4)
 
-                    st = BlankCheckValue(dr("irai_add1"), TypeS.Sstring)
-                    If BlankCheckValue(dr("irai_add2"), TypeS.Sstring).ToString() <> "" Then
-                        st = st + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Sstring)
+                    st = BlankCheckValue(dr("irai_add1"), TypeS.Str)
+                    If BlankCheckValue(dr("irai_add2"), TypeS.Str).ToString() <> "" Then
+                        st = st + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                     End If
-                    If BlankCheckValue(dr("irai_name2"), TypeS.Sstring).ToString() <> "" Then
+                    If BlankCheckValue(dr("irai_name2"), TypeS.Str).ToString() <> "" Then
                         list.stringLT(st, dp2 + 12, dp1 + 5.33, 11, 6, 0.6)
                     Else
                         list.stringLT(st, dp2 + 12, dp1 + 5.33, 11, 6, 0.9)
                     End If
 
-                    st = BlankCheckValue(dr("irai_name2"), TypeS.Sstring)
+                    st = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                     list.stringLT(st, dp2 + 12, dp1 + 5.9, 11, 6, 0.3)
 
-                    st = BlankCheckValue(dr("irai_name"), TypeS.Sstring) + " "
-                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Sstring)
+                    st = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                         Case "001"
                             st = st + "様"
                         Case "002"
@@ -964,33 +964,33 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
 
                 '品名の印刷
                 st = ""
-                If dr("print_flg1").ToString() = "1" Then st = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Sstring) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Sinteger) = 0, "", " × " + BlankCheckValue(dr("Syohin_su1"), TypeS.Sinteger).ToString()), TypeS.Sstring)
+                If dr("print_flg1").ToString() = "1" Then st = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " + BlankCheckValue(dr("Syohin_su1"), TypeS.Num).ToString()), TypeS.Str)
 
                 If dr("print_flg2").ToString() = "1" Then
                     If st <> "" Then
                         st = st + vbCrLf
                     End If
-                    st = st + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Sstring) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Sinteger) = 0, "", " × " + BlankCheckValue(dr("Syohin_su2"), TypeS.Sinteger).ToString()), TypeS.Sstring)
+                    st = st + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " + BlankCheckValue(dr("Syohin_su2"), TypeS.Num).ToString()), TypeS.Str)
                 End If
 
                 If dr("print_flg3").ToString() = "1" Then
                     If st <> "" Then
                         st = st + vbCrLf
                     End If
-                    st = st + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Sstring) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Sinteger) = 0, "", " × " + BlankCheckValue(dr("Syohin_su3"), TypeS.Sinteger).ToString()), TypeS.Sstring)
+                    st = st + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " + BlankCheckValue(dr("Syohin_su3"), TypeS.Num).ToString()), TypeS.Str)
                 End If
 
                 list.stringLT(st, dp2 + 12.1, dp1 + 6.47, 8, 5.6, 0.7)
 
                 st = ""
                 If dr("tekiyo_print_kbn").ToString() = "1" Then
-                    st = BlankCheckValue(dr("tekiyo"), TypeS.Sstring)
+                    st = BlankCheckValue(dr("tekiyo"), TypeS.Str)
                     list.stringLT(st, dp2 + 12.1, dp1 + 7.2, 8, 5.6, 0.2)
                 End If
 
                 st = ""
                 If dr("nosi_print_kbn").ToString() = "1" Then
-                    st = BlankCheckValue(dr("nosi"), TypeS.Sstring)
+                    st = BlankCheckValue(dr("nosi"), TypeS.Str)
                     list.stringLT(st, dp2 + 12.1, dp1 + 7.4, 8, 5.6, 0.2)
                 End If
 
@@ -1011,9 +1011,9 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                 End If
 
                 If dr("ukedt_print_kbn").ToString() = "1" Then
-                    list.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Sstring).ToString().PadLeft(4, " ").Substring(2, 2), dp2 + 7 + (10), dp1 + 1.33, 11, 0.5, 0.5)
-                    list.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Sstring).ToString().PadLeft(2, " "), dp2 + 8.1 + (10), dp1 + 1.33, 11, 0.5, 0.5)
-                    list.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Sstring).ToString().PadLeft(2, " "), dp2 + 9 + (10), dp1 + 1.33, 11, 0.5, 0.5)
+                    list.stringLT(BlankCheckValue(dr("ukedt_yy"), TypeS.Str).ToString().PadLeft(4, " ").Substring(2, 2), dp2 + 7 + (10), dp1 + 1.33, 11, 0.5, 0.5)
+                    list.stringLT(BlankCheckValue(dr("ukedt_mm"), TypeS.Str).ToString().PadLeft(2, " "), dp2 + 8.1 + (10), dp1 + 1.33, 11, 0.5, 0.5)
+                    list.stringLT(BlankCheckValue(dr("ukedt_dd"), TypeS.Str).ToString().PadLeft(2, " "), dp2 + 9 + (10), dp1 + 1.33, 11, 0.5, 0.5)
                 End If
 
                 If dr("haitatu_print_kbn").ToString() = "1" Then
@@ -1085,7 +1085,7 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                 '左上枠内の電話番号「0570-01-9625」の上にある依頼者（受領証のTEL）の電話番号を出力
 
                 st = ""
-                st = BlankCheckValue(dr("lcd"), TypeS.Sstring)
+                st = BlankCheckValue(dr("lcd"), TypeS.Str)
 
                 list.stringLT(st, dp2 + 18.9, dp1 + 2.5, 7, 1, 0.3)
                 list.stringLT("0120-01-9625", dp2 + 13.4, dp1 + 8 - 0.04, 8, 1, 0.4)

@@ -586,15 +586,15 @@ Public Class Cpt_A5_laser_tyaku_b2w
             ' quantity of 0 drops the ' × n' part. Example: flags 1, 0, 1 with A × 2 and B × 0
             ' print 'A × 2' and 'B' on two lines.
             If row("print_flg1").ToString = "1" Then
-                tel = BlankCheckValue(BlankCheckValue(row("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su1"), TypeS.Int) = 0, "", " × " & BlankCheckValue(row("Syohin_su1"), TypeS.Int).ToString), TypeS.Str)
+                tel = BlankCheckValue(BlankCheckValue(row("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
             End If
             If row("print_flg2").ToString = "1" Then
                 If tel <> "" Then tel = tel & vbCrLf
-                tel = tel + BlankCheckValue(BlankCheckValue(row("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su2"), TypeS.Int) = 0, "", " × " & BlankCheckValue(row("Syohin_su2"), TypeS.Int).ToString), TypeS.Str)
+                tel = tel + BlankCheckValue(BlankCheckValue(row("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
             End If
             If row("print_flg3").ToString = "1" Then
                 If tel <> "" Then tel = tel & vbCrLf
-                tel = tel + BlankCheckValue(BlankCheckValue(row("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su3"), TypeS.Int) = 0, "", " × " & BlankCheckValue(row("Syohin_su3"), TypeS.Int).ToString), TypeS.Str)
+                tel = tel + BlankCheckValue(BlankCheckValue(row("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
             End If
             Call l.stringLT(tel, CDec(ag_posx + 1.94), CDec(ag_posy + 7.05), 10, 6.5, 0.55)
             Call l.stringLT(tel, CDec(ag_posx + 1.85), CDec(ag_posy + 5.4 + 7.4), 8, 3.5, 0.9)
@@ -888,15 +888,15 @@ Public Class Cpt_A5_laser_tyaku_b2w
             '--------------------------------------------------------------------------------
             tel = ""
             If row("print_flg1").ToString = "1" Then
-                tel = BlankCheckValue(BlankCheckValue(row("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su1"), TypeS.Int) = 0, "", " × " & BlankCheckValue(row("Syohin_su1"), TypeS.Int).ToString), TypeS.Str)
+                tel = BlankCheckValue(BlankCheckValue(row("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
             End If
             If row("print_flg2").ToString = "1" Then
                 If tel <> "" Then tel = tel & vbCrLf
-                tel = tel + BlankCheckValue(BlankCheckValue(row("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su2"), TypeS.Int) = 0, "", " × " & BlankCheckValue(row("Syohin_su2"), TypeS.Int).ToString), TypeS.Str)
+                tel = tel + BlankCheckValue(BlankCheckValue(row("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
             End If
             If row("print_flg3").ToString = "1" Then
                 If tel <> "" Then tel = tel & vbCrLf
-                tel = tel + BlankCheckValue(BlankCheckValue(row("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su3"), TypeS.Int) = 0, "", " × " & BlankCheckValue(row("Syohin_su3"), TypeS.Int).ToString), TypeS.Str)
+                tel = tel + BlankCheckValue(BlankCheckValue(row("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
             End If
             Call l.stringLT(tel, CDec(ag_posx + 12.1), CDec(ag_posy + 6.47), 8, 5.6, 0.7)
 

@@ -255,7 +255,7 @@ Public Class Cpt_inkjet
             '********************
 
             Dim wsiwake As String
-            If BlankCheckValue(row("siwake_cd").ToString(), TypeS.Type1) = "" Then
+            If BlankCheckValue(row("siwake_cd").ToString(), TypeS.Str) = "" Then
                 wsiwake = ""
             Else
                 ' Takes the 6 characters after the first one, so a non-blank siwake_cd needs at
@@ -298,7 +298,7 @@ Public Class Cpt_inkjet
                     ' The middle pair picks the mark: 39 or less prints "A", and 40 or more prints
                     ' a filled square with "B". The samples cover both sides: 39 from '9993999'
                     ' and 40 from '9994099'.
-                    If Convert.ToInt64(BlankCheckValue(wsiwake_2, TypeS.Type3)) <= 39 Then
+                    If Convert.ToInt64(BlankCheckValue(wsiwake_2, TypeS.Num)) <= 39 Then
                         Insatu.stringLC("A", curr_left + 7.5, curr_top + 0.2, 25, 0.7, 1.2)
                     Else
                         Insatu.stringCC("■", curr_left + 7.1, curr_top + 0.8, 0.6, 0.4, 10)
@@ -312,36 +312,36 @@ Public Class Cpt_inkjet
             '********************
             '送り伝票 住所TEL
             '********************
-            Insatu.stringLC("TEL." + BlankCheckValue(row("todoke_tel"), TypeS.Type1), curr_left + 0.9, curr_top + 2, 11, 3.5, 0.5)
-            If BlankCheckValue(row("todoke_zip"), TypeS.Type1) = "" Then
+            Insatu.stringLC("TEL." + BlankCheckValue(row("todoke_tel"), TypeS.Str), curr_left + 0.9, curr_top + 2, 11, 3.5, 0.5)
+            If BlankCheckValue(row("todoke_zip"), TypeS.Str) = "" Then
                 wk_value = ""
             Else
                 ' Mid does not fail on short values: '1234567' prints 〒123-4567, and '12' prints
                 ' 〒12-.
-                wk_value = "〒" + Mid(BlankCheckValue(row("todoke_zip"), TypeS.Type1), 1, 3) + "-" + Mid(BlankCheckValue(row("todoke_zip"), TypeS.Type1), 4)
+                wk_value = "〒" + Mid(BlankCheckValue(row("todoke_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(row("todoke_zip"), TypeS.Str), 4)
             End If
             Insatu.stringLC(wk_value, curr_left + 0.9 + 3.8, curr_top + 2, 9, 1.5, 0.5)
 
             '********************
             '送り伝票 住所１
             '********************
-            wk_value = BlankCheckValue(row("todoke_add1"), TypeS.Type1) + vbCrLf + BlankCheckValue(row("todoke_add2"), TypeS.Type1)
+            wk_value = BlankCheckValue(row("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(row("todoke_add2"), TypeS.Str)
             Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 2.4, 10, 6, 1.1)
 
             '********************
             '送り伝票 会社名
             '********************
-            wk_value = BlankCheckValue(row("todoke_name2"), TypeS.Type1)
+            wk_value = BlankCheckValue(row("todoke_name2"), TypeS.Str)
 
             Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 3.6, 10, 6, 0.4)
 
             '********************
             '送り伝票 お届け先
             '********************
-            wk_value = BlankCheckValue(row("todoke_name"), TypeS.Type1) + " "
+            wk_value = BlankCheckValue(row("todoke_name"), TypeS.Str) + " "
             ' Honorific codes: "001" gives 様, "002" gives 御中, "003" gives 先生. Any other value,
             ' blank included, falls back to 様.
-            Select Case BlankCheckValue(row("todoke_keisyo"), TypeS.Type1)
+            Select Case BlankCheckValue(row("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     wk_value = wk_value + "様"
                 Case "002"
@@ -368,28 +368,28 @@ Public Class Cpt_inkjet
                         '********************
                         '依頼主 TEL
                         '********************
-                        Insatu.stringLC("TEL." + BlankCheckValue(row("irai_tel"), TypeS.Type1), curr_left + 0.9, curr_top + 4.5, 8, 2.2, 0.3)
-                        If BlankCheckValue(row("irai_zip"), TypeS.Type1) = "" Then
+                        Insatu.stringLC("TEL." + BlankCheckValue(row("irai_tel"), TypeS.Str), curr_left + 0.9, curr_top + 4.5, 8, 2.2, 0.3)
+                        If BlankCheckValue(row("irai_zip"), TypeS.Str) = "" Then
                             wk_value = ""
                         Else
-                            wk_value = "〒" + Mid(BlankCheckValue(row("irai_zip"), TypeS.Type1), 1, 3) + "-" + Mid(BlankCheckValue(row("irai_zip"), TypeS.Type1), 4)
+                            wk_value = "〒" + Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 4)
                         End If
                         Insatu.stringLC(wk_value, curr_left + 0.9 + 3.4, curr_top + 4.5, 8, 1.2, 0.3)
                         '********************
                         '依頼主 住所１
                         '********************
-                        wk_value = BlankCheckValue(row("irai_add1"), TypeS.Type1) + vbCrLf + BlankCheckValue(row("irai_add2"), TypeS.Type1)
+                        wk_value = BlankCheckValue(row("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(row("irai_add2"), TypeS.Str)
                         Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 4.8, 9, 5, 0.6)
                         '********************
                         '依頼主 部署
                         '********************
-                        wk_value = BlankCheckValue(row("irai_name2"), TypeS.Type1)
+                        wk_value = BlankCheckValue(row("irai_name2"), TypeS.Str)
                         Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 5.4, 9, 5, 0.3)
                         '********************
                         '依頼主 お届け先
                         '********************
-                        wk_value = BlankCheckValue(row("irai_name"), TypeS.Type1) + " "
-                        Select Case BlankCheckValue(row("irai_keisyo"), TypeS.Type1)
+                        wk_value = BlankCheckValue(row("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(row("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 wk_value = wk_value + "様"
                             Case "002"
@@ -406,27 +406,27 @@ Public Class Cpt_inkjet
                         '********************
                         '差出人 TEL
                         '********************
-                        Insatu.stringLC("TEL." + BlankCheckValue(row("company_tel"), TypeS.Type1), curr_left + 0.9, curr_top + 4.5, 8, 2.2, 0.3)
-                        If BlankCheckValue(row("company_zip"), TypeS.Type1) = "" Then
+                        Insatu.stringLC("TEL." + BlankCheckValue(row("company_tel"), TypeS.Str), curr_left + 0.9, curr_top + 4.5, 8, 2.2, 0.3)
+                        If BlankCheckValue(row("company_zip"), TypeS.Str) = "" Then
                             wk_value = ""
                         Else
-                            wk_value = "〒" + Mid(BlankCheckValue(row("company_zip"), TypeS.Type1), 1, 3) + "-" + Mid(BlankCheckValue(row("company_zip"), TypeS.Type1), 4)
+                            wk_value = "〒" + Mid(BlankCheckValue(row("company_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(row("company_zip"), TypeS.Str), 4)
                         End If
                         Insatu.stringLC(wk_value, curr_left + 0.9 + 3.4, curr_top + 4.5, 8, 1.2, 0.3)
                         '********************
                         '差出人 住所１
                         '********************
-                        wk_value = BlankCheckValue(row("company_add1"), TypeS.Type1) + vbCrLf + BlankCheckValue(row("company_add2"), TypeS.Type1)
+                        wk_value = BlankCheckValue(row("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(row("company_add2"), TypeS.Str)
                         Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 4.8, 9, 5, 0.6)
                         '********************
                         '差出人 部署
                         '********************
-                        wk_value = BlankCheckValue(row("company_name"), TypeS.Type1)
+                        wk_value = BlankCheckValue(row("company_name"), TypeS.Str)
                         Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 5.4, 9, 5, 0.3)
                         '********************
                         '差出人 お届け先
                         '********************
-                        wk_value = BlankCheckValue(row("daihyo_name"), TypeS.Type1) + " "
+                        wk_value = BlankCheckValue(row("daihyo_name"), TypeS.Str) + " "
 
                         Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 5.7, 10, 5, 0.4)
                 End Select
@@ -434,28 +434,28 @@ Public Class Cpt_inkjet
                 '********************
                 '依頼主 TEL
                 '********************
-                Insatu.stringLC("TEL." + BlankCheckValue(row("irai_tel"), TypeS.Type1), curr_left + 0.9, curr_top + 4.5, 8, 2.2, 0.3)
-                If BlankCheckValue(row("irai_zip"), TypeS.Type1) = "" Then
+                Insatu.stringLC("TEL." + BlankCheckValue(row("irai_tel"), TypeS.Str), curr_left + 0.9, curr_top + 4.5, 8, 2.2, 0.3)
+                If BlankCheckValue(row("irai_zip"), TypeS.Str) = "" Then
                     wk_value = ""
                 Else
-                    wk_value = "〒" + Mid(BlankCheckValue(row("irai_zip"), TypeS.Type1), 1, 3) + "-" + Mid(BlankCheckValue(row("irai_zip"), TypeS.Type1), 4)
+                    wk_value = "〒" + Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 4)
                 End If
                 Insatu.stringLC(wk_value, curr_left + 0.9 + 3.4, curr_top + 4.5, 8, 1.2, 0.3)
                 '********************
                 '依頼主 住所１
                 '********************
-                wk_value = BlankCheckValue(row("irai_add1"), TypeS.Type1) + vbCrLf + BlankCheckValue(row("irai_add2"), TypeS.Type1)
+                wk_value = BlankCheckValue(row("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(row("irai_add2"), TypeS.Str)
                 Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 4.8, 9, 5, 0.6)
                 '********************
                 '依頼主 部署
                 '********************
-                wk_value = BlankCheckValue(row("irai_name2"), TypeS.Type1)
+                wk_value = BlankCheckValue(row("irai_name2"), TypeS.Str)
                 Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 5.4, 9, 5, 0.3)
                 '********************
                 '依頼主 お届け先
                 '********************
-                wk_value = BlankCheckValue(row("irai_name"), TypeS.Type1) + " "
-                Select Case BlankCheckValue(row("irai_keisyo"), TypeS.Type1)
+                wk_value = BlankCheckValue(row("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(row("irai_keisyo"), TypeS.Str)
                     Case "001"
                         wk_value = wk_value + "様"
                     Case "002"
@@ -473,19 +473,19 @@ Public Class Cpt_inkjet
             '********************
             If row.Item("print_flg1").ToString() = "1" Then
                 ' Quantity 3 prints as "name × 3", and quantity 0 prints the name alone.
-                wk_value = BlankCheckValue(BlankCheckValue(row("syohin_name1"), TypeS.Type1) _
-                        & IIf(BlankCheckValue(row("Syohin_su1"), TypeS.Type4) = 0, "", " × " + BlankCheckValue(row("Syohin_su1"), TypeS.Type4).ToString()), TypeS.Type1)
+                wk_value = BlankCheckValue(BlankCheckValue(row("syohin_name1"), TypeS.Str) _
+                        & IIf(BlankCheckValue(row("Syohin_su1"), TypeS.Num) = 0, "", " × " + BlankCheckValue(row("Syohin_su1"), TypeS.Num).ToString()), TypeS.Str)
                 Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 6.1, 8, 2.8, 0.45)  '四角く囲う
             End If
 
             If row.Item("print_flg2").ToString() = "1" Then
-                wk_value = BlankCheckValue(BlankCheckValue(row("syohin_name2"), TypeS.Type1) _
-                        & IIf(BlankCheckValue(row("Syohin_su2"), TypeS.Type4) = 0, "", " × " + BlankCheckValue(row("Syohin_su2"), TypeS.Type4).ToString()), TypeS.Type1)
+                wk_value = BlankCheckValue(BlankCheckValue(row("syohin_name2"), TypeS.Str) _
+                        & IIf(BlankCheckValue(row("Syohin_su2"), TypeS.Num) = 0, "", " × " + BlankCheckValue(row("Syohin_su2"), TypeS.Num).ToString()), TypeS.Str)
                 Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 6.5, 8, 2.8, 0.45)  '四角く囲う
             End If
             If row.Item("print_flg3").ToString() = "1" Then
-                wk_value = BlankCheckValue(BlankCheckValue(row("syohin_name3"), TypeS.Type1) _
-                        & IIf(BlankCheckValue(row("Syohin_su3"), TypeS.Type4) = 0, "", " × " + BlankCheckValue(row("Syohin_su3"), TypeS.Type4).ToString()), TypeS.Type1)
+                wk_value = BlankCheckValue(BlankCheckValue(row("syohin_name3"), TypeS.Str) _
+                        & IIf(BlankCheckValue(row("Syohin_su3"), TypeS.Num) = 0, "", " × " + BlankCheckValue(row("Syohin_su3"), TypeS.Num).ToString()), TypeS.Str)
                 Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 6.9, 8, 2.8, 0.45)  '四角く囲う
             End If
 
@@ -493,7 +493,7 @@ Public Class Cpt_inkjet
             '適用
             '********************
             If row.Item("tekiyo_print_kbn").ToString() = "1" Then
-                wk_value = BlankCheckValue(row("tekiyo"), TypeS.Type1)
+                wk_value = BlankCheckValue(row("tekiyo"), TypeS.Str)
                 Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 7.5, 8, 2.8, 0.6)  '四角く囲う
             End If
 
@@ -501,13 +501,13 @@ Public Class Cpt_inkjet
             '熨斗
             '********************
             If row.Item("nosi_print_kbn").ToString() = "1" Then
-                wk_value = BlankCheckValue(row("nosi"), TypeS.Type1)
+                wk_value = BlankCheckValue(row("nosi"), TypeS.Str)
                 Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 8.1, 8, 2.8, 0.3)  '四角く囲う
 
             End If
 
             Dim den_keizoku As String
-            den_keizoku = BlankCheckValue(row("toiawase"), TypeS.Type1)
+            den_keizoku = BlankCheckValue(row("toiawase"), TypeS.Str)
             '********************
             'お問い合わせバーコード
             '********************
@@ -537,7 +537,7 @@ Public Class Cpt_inkjet
             If row.Item("ukedt_print_kbn").ToString() = "1" Then
                 ' PadLeft pads with spaces, so month 5 day 3 prints " 5月 3日", unlike the
                 ' zero-padded delivery date below.
-                Insatu.stringCC(BlankCheckValue(row("ukedt_yy"), TypeS.Type1).ToString().PadLeft(4) + "年" + BlankCheckValue(row("ukedt_mm"), TypeS.Type1).ToString().PadLeft(2) + "月" + BlankCheckValue(row("ukedt_dd"), TypeS.Type1).ToString().PadLeft(2) + "日", curr_left + 7.3, curr_top + 2, 2.2, 0.5, 8)
+                Insatu.stringCC(BlankCheckValue(row("ukedt_yy"), TypeS.Str).ToString().PadLeft(4) + "年" + BlankCheckValue(row("ukedt_mm"), TypeS.Str).ToString().PadLeft(2) + "月" + BlankCheckValue(row("ukedt_dd"), TypeS.Str).ToString().PadLeft(2) + "日", curr_left + 7.3, curr_top + 2, 2.2, 0.5, 8)
             End If
 
             '********************
@@ -609,7 +609,7 @@ Public Class Cpt_inkjet
             '**********************
             'LC出力処理
             '**********************
-            wk_value = BlankCheckValue(row("lcd"), TypeS.Type1)       '                                「おうち用・　・おしごと用」に適用
+            wk_value = BlankCheckValue(row("lcd"), TypeS.Str)       '                                「おうち用・　・おしごと用」に適用
             Insatu.stringLT(wk_value, curr_left + 1.9, curr_top + 8.9, 9, 1.5, 0.5)
             '********************
             '送り状使用期限
@@ -622,20 +622,20 @@ Public Class Cpt_inkjet
 
             ' The lower copy repeats the recipient block 8 units below the upper one (2 becomes
             ' 10, 2.4 becomes 10.4), in slightly smaller boxes.
-            Insatu.stringLC("TEL." + BlankCheckValue(row("todoke_tel"), TypeS.Type1), curr_left + 0.9, curr_top + 10, 11, 3.5, 0.5)
-            If BlankCheckValue(row("todoke_zip"), TypeS.Type1) = "" Then
+            Insatu.stringLC("TEL." + BlankCheckValue(row("todoke_tel"), TypeS.Str), curr_left + 0.9, curr_top + 10, 11, 3.5, 0.5)
+            If BlankCheckValue(row("todoke_zip"), TypeS.Str) = "" Then
                 wk_value = ""
             Else
-                wk_value = "〒" + Mid(BlankCheckValue(row("todoke_zip"), TypeS.Type1), 1, 3) + "-" + Mid(BlankCheckValue(row("todoke_zip"), TypeS.Type1), 4)
+                wk_value = "〒" + Mid(BlankCheckValue(row("todoke_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(row("todoke_zip"), TypeS.Str), 4)
             End If
             Insatu.stringLC(wk_value, curr_left + 0.9 + 3.8, curr_top + 10, 9, 1.5, 0.5)
-            wk_value = BlankCheckValue(row("todoke_add1"), TypeS.Type1) + vbCrLf + BlankCheckValue(row("todoke_add2"), TypeS.Type1)
+            wk_value = BlankCheckValue(row("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(row("todoke_add2"), TypeS.Str)
             Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 10.4, 9, 6, 1.1)
-            wk_value = BlankCheckValue(row("todoke_name2"), TypeS.Type1)
+            wk_value = BlankCheckValue(row("todoke_name2"), TypeS.Str)
             Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 11.4, 9, 6, 0.4)
 
-            wk_value = BlankCheckValue(row("todoke_name"), TypeS.Type1) + " "
-            Select Case BlankCheckValue(row("todoke_keisyo"), TypeS.Type1)
+            wk_value = BlankCheckValue(row("todoke_name"), TypeS.Str) + " "
+            Select Case BlankCheckValue(row("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     wk_value = wk_value + "様"
                 Case "002"
@@ -656,28 +656,28 @@ Public Class Cpt_inkjet
                         '********************
                         '依頼主 TEL
                         '********************
-                        Insatu.stringLC("TEL." + BlankCheckValue(row("irai_tel"), TypeS.Type1), curr_left + 0.9, curr_top + 12.1, 8, 2.2, 0.3)
-                        If BlankCheckValue(row("irai_zip"), TypeS.Type1) = "" Then
+                        Insatu.stringLC("TEL." + BlankCheckValue(row("irai_tel"), TypeS.Str), curr_left + 0.9, curr_top + 12.1, 8, 2.2, 0.3)
+                        If BlankCheckValue(row("irai_zip"), TypeS.Str) = "" Then
                             wk_value = ""
                         Else
-                            wk_value = "〒" + Mid(BlankCheckValue(row("irai_zip"), TypeS.Type1), 1, 3) + "-" + Mid(BlankCheckValue(row("irai_zip"), TypeS.Type1), 4)
+                            wk_value = "〒" + Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 4)
                         End If
                         Insatu.stringLC(wk_value, curr_left + 0.9 + 3.4, curr_top + 12.1, 8, 1.2, 0.3)
                         '********************
                         '依頼主 住所１
                         '********************
-                        wk_value = BlankCheckValue(row("irai_add1"), TypeS.Type1) + vbCrLf + BlankCheckValue(row("irai_add2"), TypeS.Type1)
+                        wk_value = BlankCheckValue(row("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(row("irai_add2"), TypeS.Str)
                         Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 12.3, 9, 5, 0.6)
                         '********************
                         '依頼主 部署
                         '********************
-                        wk_value = BlankCheckValue(row("irai_name2"), TypeS.Type1)
+                        wk_value = BlankCheckValue(row("irai_name2"), TypeS.Str)
                         Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 12.9, 9, 5, 0.3)
                         '********************
                         '依頼主 お届け先
                         '********************
-                        wk_value = BlankCheckValue(row("irai_name"), TypeS.Type1) + " "
-                        Select Case BlankCheckValue(row("irai_keisyo"), TypeS.Type1)
+                        wk_value = BlankCheckValue(row("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(row("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 wk_value = wk_value + "様"
                             Case "002"
@@ -694,27 +694,27 @@ Public Class Cpt_inkjet
                         '********************
                         '差出人 TEL
                         '********************
-                        Insatu.stringLC("TEL." + BlankCheckValue(row("company_tel"), TypeS.Type1), curr_left + 0.9, curr_top + 12.1, 8, 2.2, 0.3)
-                        If BlankCheckValue(row("company_zip"), TypeS.Type1) = "" Then
+                        Insatu.stringLC("TEL." + BlankCheckValue(row("company_tel"), TypeS.Str), curr_left + 0.9, curr_top + 12.1, 8, 2.2, 0.3)
+                        If BlankCheckValue(row("company_zip"), TypeS.Str) = "" Then
                             wk_value = ""
                         Else
-                            wk_value = "〒" + Mid(BlankCheckValue(row("company_zip"), TypeS.Type1), 1, 3) + "-" + Mid(BlankCheckValue(row("company_zip"), TypeS.Type1), 4)
+                            wk_value = "〒" + Mid(BlankCheckValue(row("company_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(row("company_zip"), TypeS.Str), 4)
                         End If
                         Insatu.stringLC(wk_value, curr_left + 0.9 + 3.4, curr_top + 12.1, 8, 1.2, 0.3)
                         '********************
                         '差出人 住所１
                         '********************
-                        wk_value = BlankCheckValue(row("company_add1"), TypeS.Type1) + vbCrLf + BlankCheckValue(row("company_add2"), TypeS.Type1)
+                        wk_value = BlankCheckValue(row("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(row("company_add2"), TypeS.Str)
                         Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 12.3, 9, 5, 0.6)
                         '********************
                         '差出人 部署
                         '********************
-                        wk_value = BlankCheckValue(row("company_name"), TypeS.Type1)
+                        wk_value = BlankCheckValue(row("company_name"), TypeS.Str)
                         Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 12.9, 9, 5, 0.3)
                         '********************
                         '差出人 お届け先
                         '********************
-                        wk_value = BlankCheckValue(row("daihyo_name"), TypeS.Type1) + " "
+                        wk_value = BlankCheckValue(row("daihyo_name"), TypeS.Str) + " "
 
                         Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 13.2, 10, 5, 0.4)
 
@@ -723,28 +723,28 @@ Public Class Cpt_inkjet
                 '********************
                 '依頼主 TEL
                 '********************
-                Insatu.stringLC("TEL." + BlankCheckValue(row("irai_tel"), TypeS.Type1), curr_left + 0.9, curr_top + 12.1, 8, 2.2, 0.3)
-                If BlankCheckValue(row("irai_zip"), TypeS.Type1) = "" Then
+                Insatu.stringLC("TEL." + BlankCheckValue(row("irai_tel"), TypeS.Str), curr_left + 0.9, curr_top + 12.1, 8, 2.2, 0.3)
+                If BlankCheckValue(row("irai_zip"), TypeS.Str) = "" Then
                     wk_value = ""
                 Else
-                    wk_value = "〒" + Mid(BlankCheckValue(row("irai_zip"), TypeS.Type1), 1, 3) + "-" + Mid(BlankCheckValue(row("irai_zip"), TypeS.Type1), 4)
+                    wk_value = "〒" + Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 4)
                 End If
                 Insatu.stringLC(wk_value, curr_left + 0.9 + 3.4, curr_top + 12.1, 8, 1.2, 0.3)
                 '********************
                 '依頼主 住所１
                 '********************
-                wk_value = BlankCheckValue(row("irai_add1"), TypeS.Type1) + vbCrLf + BlankCheckValue(row("irai_add2"), TypeS.Type1)
+                wk_value = BlankCheckValue(row("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(row("irai_add2"), TypeS.Str)
                 Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 12.3, 9, 5, 0.6)
                 '********************
                 '依頼主 部署
                 '********************
-                wk_value = BlankCheckValue(row("irai_name2"), TypeS.Type1)
+                wk_value = BlankCheckValue(row("irai_name2"), TypeS.Str)
                 Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 12.9, 9, 5, 0.3)
                 '********************
                 '依頼主 お届け先
                 '********************
-                wk_value = BlankCheckValue(row("irai_name"), TypeS.Type1) + " "
-                Select Case BlankCheckValue(row("irai_keisyo"), TypeS.Type1)
+                wk_value = BlankCheckValue(row("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(row("irai_keisyo"), TypeS.Str)
                     Case "001"
                         wk_value = wk_value + "様"
                     Case "002"
@@ -762,21 +762,21 @@ Public Class Cpt_inkjet
             '********************
             wk_value = ""
             If (row.Item("print_flg1").ToString() = "1") Then
-                wk_value = BlankCheckValue(BlankCheckValue(row("syohin_name1"), TypeS.Type1) _
-                        & IIf(BlankCheckValue(row("Syohin_su1"), TypeS.Type4) = 0, "", " × " + BlankCheckValue(row("Syohin_su1"), TypeS.Type4).ToString()), TypeS.Type1)
+                wk_value = BlankCheckValue(BlankCheckValue(row("syohin_name1"), TypeS.Str) _
+                        & IIf(BlankCheckValue(row("Syohin_su1"), TypeS.Num) = 0, "", " × " + BlankCheckValue(row("Syohin_su1"), TypeS.Num).ToString()), TypeS.Str)
                 Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 13.6, 7, 6, 0.25)  '四角く囲う
             End If
 
             wk_value = ""
             If (row.Item("print_flg2").ToString() = "1") Then
-                wk_value = BlankCheckValue(BlankCheckValue(row("syohin_name2"), TypeS.Type1) _
-                        & IIf(BlankCheckValue(row("Syohin_su2"), TypeS.Type4) = 0, "", " × " + BlankCheckValue(row("Syohin_su2"), TypeS.Type4).ToString()), TypeS.Type1)
+                wk_value = BlankCheckValue(BlankCheckValue(row("syohin_name2"), TypeS.Str) _
+                        & IIf(BlankCheckValue(row("Syohin_su2"), TypeS.Num) = 0, "", " × " + BlankCheckValue(row("Syohin_su2"), TypeS.Num).ToString()), TypeS.Str)
                 Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 13.8, 7, 6, 0.25)  '四角く囲う
             End If
             wk_value = ""
             If (row.Item("print_flg3").ToString() = "1") Then
-                wk_value = BlankCheckValue(BlankCheckValue(row("syohin_name3"), TypeS.Type1) _
-                        & IIf(BlankCheckValue(row("Syohin_su3"), TypeS.Type4) = 0, "", " × " + BlankCheckValue(row("Syohin_su3"), TypeS.Type4).ToString()), TypeS.Type1)
+                wk_value = BlankCheckValue(BlankCheckValue(row("syohin_name3"), TypeS.Str) _
+                        & IIf(BlankCheckValue(row("Syohin_su3"), TypeS.Num) = 0, "", " × " + BlankCheckValue(row("Syohin_su3"), TypeS.Num).ToString()), TypeS.Str)
                 Insatu.stringLT(wk_value, curr_left + 0.9, curr_top + 14.0, 7, 6, 0.25) '四角く囲う
             End If
 
@@ -785,7 +785,7 @@ Public Class Cpt_inkjet
             '********************
             wk_value = ""
             If (row.Item("tekiyo_print_kbn").ToString() = "1") Then
-                wk_value = BlankCheckValue(row("tekiyo"), TypeS.Type1).ToString()
+                wk_value = BlankCheckValue(row("tekiyo"), TypeS.Str).ToString()
             End If
 
             '********************
@@ -795,10 +795,10 @@ Public Class Cpt_inkjet
                 ' Unlike the upper half, the lower half puts notes and noshi in one box. When both
                 ' are non-blank they print as "notes/noshi"; either one alone prints by itself.
                 If wk_value = "" Then
-                    wk_value = BlankCheckValue(row("nosi"), TypeS.Type1).ToString()
+                    wk_value = BlankCheckValue(row("nosi"), TypeS.Str).ToString()
                 Else
-                    If BlankCheckValue(row("nosi"), TypeS.Type1).ToString() <> "" Then
-                        wk_value = wk_value + "/" + BlankCheckValue(row("nosi"), TypeS.Type1).ToString()
+                    If BlankCheckValue(row("nosi"), TypeS.Str).ToString() <> "" Then
+                        wk_value = wk_value + "/" + BlankCheckValue(row("nosi"), TypeS.Str).ToString()
                     End If
                 End If
             End If
@@ -825,7 +825,7 @@ Public Class Cpt_inkjet
             '取扱年月日
             '********************
             If row.Item("ukedt_print_kbn").ToString() = "1" Then
-                Insatu.stringCC(BlankCheckValue(row("ukedt_yy"), TypeS.Type1).ToString().PadLeft(4) + "年" + BlankCheckValue(row("ukedt_mm"), TypeS.Type1).ToString().PadLeft(2) + "月" + BlankCheckValue(row("ukedt_dd"), TypeS.Type1).ToString().PadLeft(2) + "日", curr_left + 7.3, curr_top + 9.9, 2.2, 0.5, 8)
+                Insatu.stringCC(BlankCheckValue(row("ukedt_yy"), TypeS.Str).ToString().PadLeft(4) + "年" + BlankCheckValue(row("ukedt_mm"), TypeS.Str).ToString().PadLeft(2) + "月" + BlankCheckValue(row("ukedt_dd"), TypeS.Str).ToString().PadLeft(2) + "日", curr_left + 7.3, curr_top + 9.9, 2.2, 0.5, 8)
             End If
 
             '********************
@@ -886,7 +886,7 @@ Public Class Cpt_inkjet
             '**********************
             'LC出力処理
             '**********************
-            wk_value = BlankCheckValue(row("lcd"), TypeS.Type1)       '                                「おうち用・　・おしごと用」に適用
+            wk_value = BlankCheckValue(row("lcd"), TypeS.Str)       '                                「おうち用・　・おしごと用」に適用
             Insatu.stringLT(wk_value, curr_left + 8.2, curr_top + 14.2, 8, 1.2, 0.3)
 
             Insatu.stringLT("0120-01-9625", curr_left + 2.3, curr_top + 17.4, 7, 2.2, 0.4)

@@ -208,18 +208,18 @@ Public Class Cpt_inkjet_collect
                 tmp_ds.ReadXml(My.Application.Info.DirectoryPath & "\fixb2print.xml")
                 If tmp_ds.Tables.Count > 0 Then
                     For Each row As DataRow In tmp_ds.Tables(0).Rows
-                        If BlankCheckValue(row("prtno"), TypeS.none).ToString = "150" Then
+                        If BlankCheckValue(row("prtno"), TypeS.Str).ToString = "150" Then
                             Dim tmp(9) As String
-                            tmp(0) = BlankCheckValue(row("prtno"), TypeS.none).ToString
-                            tmp(1) = BlankCheckValue(row("x"), TypeS.none).ToString
-                            tmp(2) = BlankCheckValue(row("y"), TypeS.none).ToString
-                            tmp(3) = BlankCheckValue(row("x1"), TypeS.none).ToString
-                            tmp(4) = BlankCheckValue(row("y1"), TypeS.none).ToString
-                            tmp(5) = BlankCheckValue(row("wid"), TypeS.none).ToString
-                            tmp(6) = BlankCheckValue(row("heig"), TypeS.none).ToString
-                            tmp(7) = BlankCheckValue(row("syurui"), TypeS.none).ToString
-                            tmp(8) = BlankCheckValue(row("moji"), TypeS.none).ToString
-                            tmp(9) = BlankCheckValue(row("mojisize"), TypeS.none).ToString
+                            tmp(0) = BlankCheckValue(row("prtno"), TypeS.Str).ToString
+                            tmp(1) = BlankCheckValue(row("x"), TypeS.Str).ToString
+                            tmp(2) = BlankCheckValue(row("y"), TypeS.Str).ToString
+                            tmp(3) = BlankCheckValue(row("x1"), TypeS.Str).ToString
+                            tmp(4) = BlankCheckValue(row("y1"), TypeS.Str).ToString
+                            tmp(5) = BlankCheckValue(row("wid"), TypeS.Str).ToString
+                            tmp(6) = BlankCheckValue(row("heig"), TypeS.Str).ToString
+                            tmp(7) = BlankCheckValue(row("syurui"), TypeS.Str).ToString
+                            tmp(8) = BlankCheckValue(row("moji"), TypeS.Str).ToString
+                            tmp(9) = BlankCheckValue(row("mojisize"), TypeS.Str).ToString
                             fixprintdata.Add(tmp)
                         End If
 
@@ -311,7 +311,7 @@ Public Class Cpt_inkjet_collect
             End Try
 
             '伝票番号
-            Dim DenNo As String = BlankCheckValue(row("toiawase"), TypeS.none)
+            Dim DenNo As String = BlankCheckValue(row("toiawase"), TypeS.Str)
             ' toiawase must be at least 12 characters, or Substring throws outside any Try. Only
             ' the first 12 characters are shown, split 4-4-4, e.g. '111111111111' becomes
             ' "1111-1111-1111". The barcodes below encode the whole value.
@@ -341,32 +341,32 @@ Public Class Cpt_inkjet_collect
 
             '届先側
             'TEL.
-            li.stringLC("TEL." + BlankCheckValue(row("todoke_tel"), TypeS.none), posx + (1), posy + (0.5), 7, 2.5, 0.5)
+            li.stringLC("TEL." + BlankCheckValue(row("todoke_tel"), TypeS.Str), posx + (1), posy + (0.5), 7, 2.5, 0.5)
 
             '郵便番号
-            If BlankCheckValue(row("todoke_zip"), TypeS.none) = "" Then
+            If BlankCheckValue(row("todoke_zip"), TypeS.Str) = "" Then
                 find = ""
             Else
                 ' Zip codes are split after the third character, e.g. '9999999' becomes
                 ' "〒999-9999". An empty zip prints nothing.
-                find = "〒" & Mid(BlankCheckValue(row("todoke_zip"), TypeS.none), 1, 3) & "-" & Mid(BlankCheckValue(row("todoke_zip"), TypeS.none), 4)
+                find = "〒" & Mid(BlankCheckValue(row("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(row("todoke_zip"), TypeS.Str), 4)
             End If
             li.stringLC(find, posx + (1 + 3), posy + (0.5), 7, 1.5, 0.5)
 
             '住所（行長８）（行数４）
-            find = BlankCheckValue(row("todoke_add1"), TypeS.none) + vbCrLf + _
-                   BlankCheckValue(row("todoke_add2"), TypeS.none)
+            find = BlankCheckValue(row("todoke_add1"), TypeS.Str) + vbCrLf + _
+                   BlankCheckValue(row("todoke_add2"), TypeS.Str)
             li.stringLT(find, posx + (1), posy + (0.9), 8, 4.3, 0.8)
 
             '住所２（会社／部署名）（行長８）
-            find = BlankCheckValue(row("todoke_name2"), TypeS.none)
+            find = BlankCheckValue(row("todoke_name2"), TypeS.Str)
             li.stringLT(find, posx + (1), posy + (1.7), 8, 6, 0.4)
 
             '氏名（行長９）
-            find = BlankCheckValue(row("todoke_name"), TypeS.none) + " "
+            find = BlankCheckValue(row("todoke_name"), TypeS.Str) + " "
             ' Honorific codes: 002 gives 御中 and 003 gives 先生. 001, blank or any unknown code gives
             ' 様.
-            Select Case BlankCheckValue(row("todoke_keisyo"), TypeS.none)
+            Select Case BlankCheckValue(row("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     find += "様"
                 Case "002"
@@ -387,28 +387,28 @@ Public Class Cpt_inkjet_collect
                     Case "1"
                         '依頼先
                         'TEL.
-                        li.stringLC("TEL." + BlankCheckValue(row("irai_tel"), TypeS.none), posx + (1), posy + (2.55), 7, 2.5, 0.3)
+                        li.stringLC("TEL." + BlankCheckValue(row("irai_tel"), TypeS.Str), posx + (1), posy + (2.55), 7, 2.5, 0.3)
 
                         '郵便番号
-                        If BlankCheckValue(row("irai_zip"), TypeS.none) = "" Then
+                        If BlankCheckValue(row("irai_zip"), TypeS.Str) = "" Then
                             find = ""
                         Else
-                            find = "〒" & Mid(BlankCheckValue(row("irai_zip"), TypeS.none), 1, 3) & "-" & Mid(BlankCheckValue(row("irai_zip"), TypeS.none), 4)
+                            find = "〒" & Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 4)
                         End If
                         li.stringLC(find, posx + (1 + 3.2), posy + (2.55), 7, 1.6, 0.3)
 
                         '住所（行長８）（行数４）
-                        find = BlankCheckValue(row("irai_add1"), TypeS.none) + vbCrLf + _
-                               BlankCheckValue(row("irai_add2"), TypeS.none)
+                        find = BlankCheckValue(row("irai_add1"), TypeS.Str) + vbCrLf + _
+                               BlankCheckValue(row("irai_add2"), TypeS.Str)
                         li.stringLT(find, posx + (1), posy + (2.85), 8, 6, 0.6)
 
                         '住所２（会社／部署名）（行長８）
-                        find = BlankCheckValue(row("irai_name2"), TypeS.none)
+                        find = BlankCheckValue(row("irai_name2"), TypeS.Str)
                         li.stringLT(find, posx + (1), posy + (3.4), 8, 6, 0.3)
 
                         '氏名（行長９）
-                        find = BlankCheckValue(row("irai_name"), TypeS.none) + " "
-                        Select Case BlankCheckValue(row("irai_keisyo"), TypeS.none)
+                        find = BlankCheckValue(row("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(row("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 find += "様"
                             Case "002"
@@ -424,27 +424,27 @@ Public Class Cpt_inkjet_collect
                     Case "2"
                         '元請'依頼先
                         'TEL.
-                        li.stringLC("TEL." + BlankCheckValue(row("company_tel"), TypeS.none), posx + (1), posy + (2.55), 7, 2.5, 0.3)
+                        li.stringLC("TEL." + BlankCheckValue(row("company_tel"), TypeS.Str), posx + (1), posy + (2.55), 7, 2.5, 0.3)
 
                         '郵便番号
-                        If BlankCheckValue(row("company_zip"), TypeS.none) = "" Then
+                        If BlankCheckValue(row("company_zip"), TypeS.Str) = "" Then
                             find = ""
                         Else
-                            find = "〒" & Mid(BlankCheckValue(row("company_zip"), TypeS.none), 1, 3) & "-" & Mid(BlankCheckValue(row("company_zip"), TypeS.none), 4)
+                            find = "〒" & Mid(BlankCheckValue(row("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(row("company_zip"), TypeS.Str), 4)
                         End If
                         li.stringLC(find, posx + (1 + 3.2), posy + (2.55), 7, 1.6, 0.3)
 
                         '住所（行長８）（行数４）
-                        find = BlankCheckValue(row("company_add1"), TypeS.none) + vbCrLf + _
-                               BlankCheckValue(row("company_add2"), TypeS.none)
+                        find = BlankCheckValue(row("company_add1"), TypeS.Str) + vbCrLf + _
+                               BlankCheckValue(row("company_add2"), TypeS.Str)
                         li.stringLT(find, posx + (1), posy + (2.85), 8, 6, 0.6)
 
                         '住所２（会社／部署名）（行長８）
-                        find = BlankCheckValue(row("company_name"), TypeS.none)
+                        find = BlankCheckValue(row("company_name"), TypeS.Str)
                         li.stringLT(find, posx + (1), posy + (3.4), 8, 6, 0.3)
 
                         '代表者名（行長９）
-                        find = BlankCheckValue(row("daihyo_name"), TypeS.none) + " "
+                        find = BlankCheckValue(row("daihyo_name"), TypeS.Str) + " "
                         li.stringLT(find, posx + (1), posy + (3.7), 9, 6, 0.4)
 
 
@@ -453,28 +453,28 @@ Public Class Cpt_inkjet_collect
 
             Else
                 'TEL.
-                li.stringLC("TEL." + BlankCheckValue(row("irai_tel"), TypeS.none), posx + (1), posy + (2.55), 7, 2.5, 0.3)
+                li.stringLC("TEL." + BlankCheckValue(row("irai_tel"), TypeS.Str), posx + (1), posy + (2.55), 7, 2.5, 0.3)
 
                 '郵便番号
-                If BlankCheckValue(row("irai_zip"), TypeS.none) = "" Then
+                If BlankCheckValue(row("irai_zip"), TypeS.Str) = "" Then
                     find = ""
                 Else
-                    find = "〒" & Mid(BlankCheckValue(row("irai_zip"), TypeS.none), 1, 3) & "-" & Mid(BlankCheckValue(row("irai_zip"), TypeS.none), 4)
+                    find = "〒" & Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 4)
                 End If
                 li.stringLC(find, posx + (1 + 3.2), posy + (2.55), 7, 1.6, 0.3)
 
                 '住所（行長８）（行数４）
-                find = BlankCheckValue(row("irai_add1"), TypeS.none) + vbCrLf + _
-                       BlankCheckValue(row("irai_add2"), TypeS.none)
+                find = BlankCheckValue(row("irai_add1"), TypeS.Str) + vbCrLf + _
+                       BlankCheckValue(row("irai_add2"), TypeS.Str)
                 li.stringLT(find, posx + (1), posy + (2.85), 8, 6, 0.6)
 
                 '住所２（会社／部署名）（行長８）
-                find = BlankCheckValue(row("irai_name2"), TypeS.none)
+                find = BlankCheckValue(row("irai_name2"), TypeS.Str)
                 li.stringLT(find, posx + (1), posy + (3.4), 8, 6, 0.3)
 
                 '氏名（行長９）
-                find = BlankCheckValue(row("irai_name"), TypeS.none) + " "
-                Select Case BlankCheckValue(row("irai_keisyo"), TypeS.none)
+                find = BlankCheckValue(row("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(row("irai_keisyo"), TypeS.Str)
                     Case "001"
                         find += "様"
                     Case "002"
@@ -491,27 +491,27 @@ Public Class Cpt_inkjet_collect
             If row("print_flg1").ToString = "1" Then
                 ' The " × n" suffix is added only when the quantity is non-zero. Override names
                 ' from the query carry quantity 0, so they print bare.
-                find = BlankCheckValue(BlankCheckValue(row("syohin_name1"), TypeS.none) & IIf(BlankCheckValue(row("Syohin_su1"), TypeS.num) = 0, "", " × " & BlankCheckValue(row("Syohin_su1"), TypeS.num).ToString), TypeS.none)
+                find = BlankCheckValue(BlankCheckValue(row("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                 li.stringLT(find, posx + (1), posy + (4.1), 7, 7, 0.25)
             End If
             '商品名２
             find = ""
             If row("print_flg2").ToString = "1" Then
-                find = BlankCheckValue(BlankCheckValue(row("syohin_name2"), TypeS.none) & IIf(BlankCheckValue(row("Syohin_su2"), TypeS.num) = 0, "", " × " & BlankCheckValue(row("Syohin_su2"), TypeS.num).ToString), TypeS.none)
+                find = BlankCheckValue(BlankCheckValue(row("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                 li.stringLT(find, posx + (1), posy + (4.3), 7, 7, 0.25)
             End If
 
             find = ""
             '商品名３
             If row("print_flg3").ToString = "1" Then
-                find = BlankCheckValue(BlankCheckValue(row("syohin_name3"), TypeS.none) & IIf(BlankCheckValue(row("Syohin_su3"), TypeS.num) = 0, "", " × " & BlankCheckValue(row("Syohin_su3"), TypeS.num).ToString), TypeS.none)
+                find = BlankCheckValue(BlankCheckValue(row("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                 li.stringLT(find, posx + (1), posy + (4.5), 7, 7, 0.25)
             End If
 
             find = ""
             '摘要
             If row("tekiyo_print_kbn").ToString = "1" Then
-                find = BlankCheckValue(row("tekiyo"), TypeS.none).ToString
+                find = BlankCheckValue(row("tekiyo"), TypeS.Str).ToString
             End If
 
             '熨斗
@@ -519,10 +519,10 @@ Public Class Cpt_inkjet_collect
                 ' Tekiyo and noshi share one line, joined with "/" only when both are present.
                 ' Either one alone prints unchanged, and the line is drawn even when empty.
                 If find = "" Then
-                    find = BlankCheckValue(row("nosi"), TypeS.none).ToString
+                    find = BlankCheckValue(row("nosi"), TypeS.Str).ToString
                 Else
-                    If BlankCheckValue(row("nosi"), TypeS.none).ToString <> "" Then
-                        find = find + "/" + BlankCheckValue(row("nosi"), TypeS.none).ToString
+                    If BlankCheckValue(row("nosi"), TypeS.Str).ToString <> "" Then
+                        find = find + "/" + BlankCheckValue(row("nosi"), TypeS.Str).ToString
                     Else
 
                     End If
@@ -532,7 +532,7 @@ Public Class Cpt_inkjet_collect
             '摘要
             li.stringLT(find, posx + (1), posy + (4.7), 7, 6, 0.25)
 
-            If BlankCheckValue(row("siwake_cd").ToString, TypeS.none) = "" Then
+            If BlankCheckValue(row("siwake_cd").ToString, TypeS.Str) = "" Then
                 barc = ""
             Else
                 barc = row("siwake_cd").ToString.Substring(1, 6)
@@ -568,7 +568,7 @@ Public Class Cpt_inkjet_collect
                     ' The middle pair decides the mark. Above 39, a ■ and "B" are drawn; otherwise
                     ' "A". For example, '9993999' gives gyomu "39" and prints A, and '9994099'
                     ' gives "40" and prints B.
-                    If Convert.ToInt64(BlankCheckValue(gyomu, TypeS.int)) > 39 Then
+                    If Convert.ToInt64(BlankCheckValue(gyomu, TypeS.Num)) > 39 Then
                         li.stringCC("■", posx + 7.3, posy + 6.4, 0.6, 0.4, 10)
                         li.stringLC("B", posx + 7.6, posy + 5.9, 25, 3.8, 1.2)
                     Else
@@ -587,27 +587,27 @@ Public Class Cpt_inkjet_collect
                     e.Graphics.DrawImage(My.Resources.reito_small, Convert.ToSingle(posx) + 85.5F + Convert.ToSingle(leftmargin), Convert.ToSingle(posy + (59) + topmargin), 11.5F, 10)
             End Select
 
-            li.stringLC("TEL." + BlankCheckValue(row("todoke_tel"), TypeS.none), posx + (1), posy + (7.1), 11, 3.5, 0.5)
+            li.stringLC("TEL." + BlankCheckValue(row("todoke_tel"), TypeS.Str), posx + (1), posy + (7.1), 11, 3.5, 0.5)
             '郵便番号
-            If BlankCheckValue(row("todoke_zip"), TypeS.none) = "" Then
+            If BlankCheckValue(row("todoke_zip"), TypeS.Str) = "" Then
                 find = ""
             Else
-                find = "〒" & Mid(BlankCheckValue(row("todoke_zip"), TypeS.none), 1, 3) & "-" & Mid(BlankCheckValue(row("todoke_zip"), TypeS.none), 4)
+                find = "〒" & Mid(BlankCheckValue(row("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(row("todoke_zip"), TypeS.Str), 4)
             End If
             li.stringLC(find, posx + (0.7 + 3.8), posy + (7.2), 9, 1.5, 0.5)
 
             '住所（行長８）（行数４）
-            find = BlankCheckValue(row("todoke_add1"), TypeS.none) + vbCrLf + _
-                   BlankCheckValue(row("todoke_add2"), TypeS.none)
+            find = BlankCheckValue(row("todoke_add1"), TypeS.Str) + vbCrLf + _
+                   BlankCheckValue(row("todoke_add2"), TypeS.Str)
             li.stringLT(find, posx + (1), posy + (7.5), 10, 4.6, 1.1)
 
             '住所２（会社／部署名）（行長８）
-            find = BlankCheckValue(row("todoke_name2"), TypeS.none)
+            find = BlankCheckValue(row("todoke_name2"), TypeS.Str)
             li.stringLT(find, posx + (1), posy + (8.6), 10, 5, 0.4)
 
             '氏名（行長９）
-            find = BlankCheckValue(row("todoke_name"), TypeS.none) + " "
-            Select Case BlankCheckValue(row("todoke_keisyo"), TypeS.none)
+            find = BlankCheckValue(row("todoke_name"), TypeS.Str) + " "
+            Select Case BlankCheckValue(row("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     find += "様"
                 Case "002"
@@ -625,28 +625,28 @@ Public Class Cpt_inkjet_collect
                     Case "1"
                         '依頼先
                         'TEL.
-                        li.stringLC("TEL." + BlankCheckValue(row("irai_tel"), TypeS.none), posx + (1), posy + (9.4), 8, 2.5, 0.3)
+                        li.stringLC("TEL." + BlankCheckValue(row("irai_tel"), TypeS.Str), posx + (1), posy + (9.4), 8, 2.5, 0.3)
 
                         '郵便番号
-                        If BlankCheckValue(row("irai_zip"), TypeS.none) = "" Then
+                        If BlankCheckValue(row("irai_zip"), TypeS.Str) = "" Then
                             find = ""
                         Else
-                            find = "〒" & Mid(BlankCheckValue(row("irai_zip"), TypeS.none), 1, 3) & "-" & Mid(BlankCheckValue(row("irai_zip"), TypeS.none), 4)
+                            find = "〒" & Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 4)
                         End If
                         li.stringLC(find, posx + (1 + 3.2), posy + (9.4), 8, 1.6, 0.3)
 
                         '住所（行長８）（行数４）
-                        find = BlankCheckValue(row("irai_add1"), TypeS.none) + vbCrLf + _
-                               BlankCheckValue(row("irai_add2"), TypeS.none)
+                        find = BlankCheckValue(row("irai_add1"), TypeS.Str) + vbCrLf + _
+                               BlankCheckValue(row("irai_add2"), TypeS.Str)
                         li.stringLT(find, posx + (1), posy + (9.7), 9, 4.6, 0.6)
 
                         '住所２（会社／部署名）（行長８）
-                        find = BlankCheckValue(row("irai_name2"), TypeS.none)
+                        find = BlankCheckValue(row("irai_name2"), TypeS.Str)
                         li.stringLT(find, posx + (1), posy + (10.3), 9, 4.6, 0.3)
 
                         '氏名（行長９）
-                        find = BlankCheckValue(row("irai_name"), TypeS.none) + " "
-                        Select Case BlankCheckValue(row("irai_keisyo"), TypeS.none)
+                        find = BlankCheckValue(row("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(row("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 find += "様"
                             Case "002"
@@ -662,27 +662,27 @@ Public Class Cpt_inkjet_collect
 
                         '元請 依頼先
                         'TEL.
-                        li.stringLC("TEL." + BlankCheckValue(row("company_tel"), TypeS.none), posx + (1), posy + (9.4), 8, 2.5, 0.3)
+                        li.stringLC("TEL." + BlankCheckValue(row("company_tel"), TypeS.Str), posx + (1), posy + (9.4), 8, 2.5, 0.3)
 
                         '郵便番号
-                        If BlankCheckValue(row("company_zip"), TypeS.none) = "" Then
+                        If BlankCheckValue(row("company_zip"), TypeS.Str) = "" Then
                             find = ""
                         Else
-                            find = "〒" & Mid(BlankCheckValue(row("company_zip"), TypeS.none), 1, 3) & "-" & Mid(BlankCheckValue(row("company_zip"), TypeS.none), 4)
+                            find = "〒" & Mid(BlankCheckValue(row("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(row("company_zip"), TypeS.Str), 4)
                         End If
                         li.stringLC(find, posx + (1 + 3.2), posy + (9.4), 8, 1.6, 0.3)
 
                         '住所（行長８）（行数４）
-                        find = BlankCheckValue(row("company_add1"), TypeS.none) + vbCrLf + _
-                               BlankCheckValue(row("company_add2"), TypeS.none)
+                        find = BlankCheckValue(row("company_add1"), TypeS.Str) + vbCrLf + _
+                               BlankCheckValue(row("company_add2"), TypeS.Str)
                         li.stringLT(find, posx + (1), posy + (9.7), 9, 4.6, 0.6)
 
                         '住所２（会社／部署名）（行長８）
-                        find = BlankCheckValue(row("company_name"), TypeS.none)
+                        find = BlankCheckValue(row("company_name"), TypeS.Str)
                         li.stringLT(find, posx + (1), posy + (10.3), 9, 4.6, 0.3)
 
                         '代表者氏名（行長９）
-                        find = BlankCheckValue(row("daihyo_name"), TypeS.none) + " "
+                        find = BlankCheckValue(row("daihyo_name"), TypeS.Str) + " "
                         li.stringLT(find, posx + (1), posy + (10.7), 10, 5, 0.4)
 
 
@@ -690,28 +690,28 @@ Public Class Cpt_inkjet_collect
             Else
 
                 'TEL.
-                li.stringLC("TEL." + BlankCheckValue(row("irai_tel"), TypeS.none), posx + (1), posy + (9.4), 8, 2.5, 0.3)
+                li.stringLC("TEL." + BlankCheckValue(row("irai_tel"), TypeS.Str), posx + (1), posy + (9.4), 8, 2.5, 0.3)
 
                 '郵便番号
-                If BlankCheckValue(row("irai_zip"), TypeS.none) = "" Then
+                If BlankCheckValue(row("irai_zip"), TypeS.Str) = "" Then
                     find = ""
                 Else
-                    find = "〒" & Mid(BlankCheckValue(row("irai_zip"), TypeS.none), 1, 3) & "-" & Mid(BlankCheckValue(row("irai_zip"), TypeS.none), 4)
+                    find = "〒" & Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 4)
                 End If
                 li.stringLC(find, posx + (1 + 3.2), posy + (9.4), 8, 1.6, 0.3)
 
                 '住所（行長８）（行数４）
-                find = BlankCheckValue(row("irai_add1"), TypeS.none) + vbCrLf + _
-                       BlankCheckValue(row("irai_add2"), TypeS.none)
+                find = BlankCheckValue(row("irai_add1"), TypeS.Str) + vbCrLf + _
+                       BlankCheckValue(row("irai_add2"), TypeS.Str)
                 li.stringLT(find, posx + (1), posy + (9.7), 9, 4.6, 0.6)
 
                 '住所２（会社／部署名）（行長８）
-                find = BlankCheckValue(row("irai_name2"), TypeS.none)
+                find = BlankCheckValue(row("irai_name2"), TypeS.Str)
                 li.stringLT(find, posx + (1), posy + (10.3), 9, 4.6, 0.3)
 
                 '氏名（行長９）
-                find = BlankCheckValue(row("irai_name"), TypeS.none) + " "
-                Select Case BlankCheckValue(row("irai_keisyo"), TypeS.none)
+                find = BlankCheckValue(row("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(row("irai_keisyo"), TypeS.Str)
                     Case "001"
                         find += "様"
                     Case "002"
@@ -734,17 +734,17 @@ Public Class Cpt_inkjet_collect
 
             '商品名１
             If row("print_flg1").ToString = "1" Then
-                find = BlankCheckValue(BlankCheckValue(row("syohin_name1"), TypeS.none) & IIf(BlankCheckValue(row("Syohin_su1"), TypeS.num) = 0, "", " × " & BlankCheckValue(row("Syohin_su1"), TypeS.num).ToString), TypeS.none)
+                find = BlankCheckValue(BlankCheckValue(row("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                 li.stringLT(find, posx + (1), posy + (11.1), 8, 3.4, 0.45)
             End If
             '商品名２
             If row("print_flg2").ToString = "1" Then
-                find = BlankCheckValue(BlankCheckValue(row("syohin_name2"), TypeS.none) & IIf(BlankCheckValue(row("Syohin_su2"), TypeS.num) = 0, "", " × " & BlankCheckValue(row("Syohin_su2"), TypeS.num).ToString), TypeS.none)
+                find = BlankCheckValue(BlankCheckValue(row("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                 li.stringLT(find, posx + (1), posy + (11.5), 8, 3.4, 0.45)
             End If
             '商品名３
             If row("print_flg3").ToString = "1" Then
-                find = BlankCheckValue(BlankCheckValue(row("syohin_name3"), TypeS.none) & IIf(BlankCheckValue(row("Syohin_su3"), TypeS.num) = 0, "", " × " & BlankCheckValue(row("Syohin_su3"), TypeS.num).ToString), TypeS.none)
+                find = BlankCheckValue(BlankCheckValue(row("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                 li.stringLT(find, posx + (1), posy + (11.9), 8, 3.4, 0.45)
             End If
 
@@ -752,12 +752,12 @@ Public Class Cpt_inkjet_collect
             If row("tekiyo_print_kbn").ToString = "1" Then
                 ' In this section tekiyo and noshi go on separate lines. Each is printed only when
                 ' its own print flag is "1".
-                find = BlankCheckValue(row("tekiyo"), TypeS.none)
+                find = BlankCheckValue(row("tekiyo"), TypeS.Str)
                 li.stringLT(find, posx + (1), posy + (12.4), 8, 3.4, 0.6)
             End If
             '熨斗
             If row("nosi_print_kbn").ToString = "1" Then
-                find = BlankCheckValue(row("nosi"), TypeS.none)
+                find = BlankCheckValue(row("nosi"), TypeS.Str)
                 li.stringLT(find, posx + (1), posy + (13), 8, 3.4, 0.3)
             End If
 
@@ -781,9 +781,9 @@ Public Class Cpt_inkjet_collect
             ' 3 prints as " 3月". The digits therefore stay aligned on the form.
             If row("ukedt_print_kbn").ToString = "1" Then
                 '納品日付
-                li.stringCC(BlankCheckValue(row("ukedt_yy"), TypeS.none).ToString.PadLeft(4, " "c) & "年" & _
-                                   BlankCheckValue(row("ukedt_mm"), TypeS.none).ToString.PadLeft(2, " "c) & "月" & _
-                                   BlankCheckValue(row("ukedt_dd"), TypeS.none).ToString.PadLeft(2, " "c) & "日", posx + (7.2), posy + (7.35), 2.5, 0.6, 8)
+                li.stringCC(BlankCheckValue(row("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c) & "年" & _
+                                   BlankCheckValue(row("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c) & "月" & _
+                                   BlankCheckValue(row("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c) & "日", posx + (7.2), posy + (7.35), 2.5, 0.6, 8)
             End If
 
             If row("haitatu_print_kbn").ToString = "1" Then
@@ -825,30 +825,30 @@ Public Class Cpt_inkjet_collect
             li.stringLT("送り状使用期限 " & kigen.Year.ToString.Substring(2, 2) & "年" & kigen.Month.ToString("00") & "月" & kigen.Day.ToString("00") & "日迄", posx + (0.7), posy + (13.5), 7, 3.5, 0.3)
 
             'LCD
-            find = BlankCheckValue(row("lcd"), TypeS.none)
+            find = BlankCheckValue(row("lcd"), TypeS.Str)
             li.stringLT(find, posx + (1.8), posy + (13.8), 9, 2, 0.3)
 
-            li.stringLC("TEL." + BlankCheckValue(row("todoke_tel"), TypeS.none), posx + (1), posy + (15.3), 11, 3.5, 0.5)
+            li.stringLC("TEL." + BlankCheckValue(row("todoke_tel"), TypeS.Str), posx + (1), posy + (15.3), 11, 3.5, 0.5)
             '郵便番号
-            If BlankCheckValue(row("todoke_zip"), TypeS.none) = "" Then
+            If BlankCheckValue(row("todoke_zip"), TypeS.Str) = "" Then
                 find = ""
             Else
-                find = "〒" & Mid(BlankCheckValue(row("todoke_zip"), TypeS.none), 1, 3) & "-" & Mid(BlankCheckValue(row("todoke_zip"), TypeS.none), 4)
+                find = "〒" & Mid(BlankCheckValue(row("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(row("todoke_zip"), TypeS.Str), 4)
             End If
             li.stringLC(find, posx + (0.7 + 3.8), posy + (15.4), 9, 1.5, 0.5)
 
             '住所（行長８）（行数４）
-            find = BlankCheckValue(row("todoke_add1"), TypeS.none) + vbCrLf + _
-                   BlankCheckValue(row("todoke_add2"), TypeS.none)
+            find = BlankCheckValue(row("todoke_add1"), TypeS.Str) + vbCrLf + _
+                   BlankCheckValue(row("todoke_add2"), TypeS.Str)
             li.stringLT(find, posx + (1), posy + (15.7), 10, 4.6, 1.1)
 
             '住所２（会社／部署名）（行長８）
-            find = BlankCheckValue(row("todoke_name2"), TypeS.none)
+            find = BlankCheckValue(row("todoke_name2"), TypeS.Str)
             li.stringLT(find, posx + (1), posy + (16.8), 10, 5, 0.4)
 
             '氏名（行長９）
-            find = BlankCheckValue(row("todoke_name"), TypeS.none) + " "
-            Select Case BlankCheckValue(row("todoke_keisyo"), TypeS.none)
+            find = BlankCheckValue(row("todoke_name"), TypeS.Str) + " "
+            Select Case BlankCheckValue(row("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     find += "様"
                 Case "002"
@@ -866,28 +866,28 @@ Public Class Cpt_inkjet_collect
                     Case "1"
                         '依頼先
                         'TEL.
-                        li.stringLC("TEL." + BlankCheckValue(row("irai_tel"), TypeS.none), posx + (1), posy + (17.55), 8, 2.5, 0.3)
+                        li.stringLC("TEL." + BlankCheckValue(row("irai_tel"), TypeS.Str), posx + (1), posy + (17.55), 8, 2.5, 0.3)
 
                         '郵便番号
-                        If BlankCheckValue(row("irai_zip"), TypeS.none) = "" Then
+                        If BlankCheckValue(row("irai_zip"), TypeS.Str) = "" Then
                             find = ""
                         Else
-                            find = "〒" & Mid(BlankCheckValue(row("irai_zip"), TypeS.none), 1, 3) & "-" & Mid(BlankCheckValue(row("irai_zip"), TypeS.none), 4)
+                            find = "〒" & Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 4)
                         End If
                         li.stringLC(find, posx + (1 + 3.2), posy + (17.55), 8, 1.6, 0.3)
 
                         '住所（行長８）（行数４）
-                        find = BlankCheckValue(row("irai_add1"), TypeS.none) + vbCrLf + _
-                               BlankCheckValue(row("irai_add2"), TypeS.none)
+                        find = BlankCheckValue(row("irai_add1"), TypeS.Str) + vbCrLf + _
+                               BlankCheckValue(row("irai_add2"), TypeS.Str)
                         li.stringLT(find, posx + (1), posy + (17.8), 9, 4.6, 0.6)
 
                         '住所２（会社／部署名）（行長８）
-                        find = BlankCheckValue(row("irai_name2"), TypeS.none)
+                        find = BlankCheckValue(row("irai_name2"), TypeS.Str)
                         li.stringLT(find, posx + (1), posy + (18.4), 9, 4.6, 0.3)
 
                         '氏名（行長９）
-                        find = BlankCheckValue(row("irai_name"), TypeS.none) + " "
-                        Select Case BlankCheckValue(row("irai_keisyo"), TypeS.none)
+                        find = BlankCheckValue(row("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(row("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 find += "様"
                             Case "002"
@@ -902,54 +902,54 @@ Public Class Cpt_inkjet_collect
                     Case "2"
                         '元請 依頼先
                         'TEL.
-                        li.stringLC("TEL." + BlankCheckValue(row("company_tel"), TypeS.none), posx + (1), posy + (17.55), 8, 2.5, 0.3)
+                        li.stringLC("TEL." + BlankCheckValue(row("company_tel"), TypeS.Str), posx + (1), posy + (17.55), 8, 2.5, 0.3)
 
                         '郵便番号
-                        If BlankCheckValue(row("company_zip"), TypeS.none) = "" Then
+                        If BlankCheckValue(row("company_zip"), TypeS.Str) = "" Then
                             find = ""
                         Else
-                            find = "〒" & Mid(BlankCheckValue(row("company_zip"), TypeS.none), 1, 3) & "-" & Mid(BlankCheckValue(row("company_zip"), TypeS.none), 4)
+                            find = "〒" & Mid(BlankCheckValue(row("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(row("company_zip"), TypeS.Str), 4)
                         End If
                         li.stringLC(find, posx + (1 + 3.2), posy + (17.55), 8, 1.6, 0.3)
 
                         '住所（行長８）（行数４）
-                        find = BlankCheckValue(row("company_add1"), TypeS.none) + vbCrLf + _
-                               BlankCheckValue(row("company_add2"), TypeS.none)
+                        find = BlankCheckValue(row("company_add1"), TypeS.Str) + vbCrLf + _
+                               BlankCheckValue(row("company_add2"), TypeS.Str)
                         li.stringLT(find, posx + (1), posy + (17.8), 9, 4.6, 0.6)
 
                         '住所２（会社／部署名）（行長８）
-                        find = BlankCheckValue(row("company_name"), TypeS.none)
+                        find = BlankCheckValue(row("company_name"), TypeS.Str)
                         li.stringLT(find, posx + (1), posy + (18.4), 9, 4.6, 0.3)
 
                         '代表者氏名（行長９）
-                        find = BlankCheckValue(row("daihyo_name"), TypeS.none) + " "
+                        find = BlankCheckValue(row("daihyo_name"), TypeS.Str) + " "
                         li.stringLT(find, posx + (1), posy + (18.7), 10, 5, 0.4)
 
                 End Select
             Else
                 'TEL.
-                li.stringLC("TEL." + BlankCheckValue(row("irai_tel"), TypeS.none), posx + (1), posy + (17.55), 8, 2.5, 0.3)
+                li.stringLC("TEL." + BlankCheckValue(row("irai_tel"), TypeS.Str), posx + (1), posy + (17.55), 8, 2.5, 0.3)
 
                 '郵便番号
-                If BlankCheckValue(row("irai_zip"), TypeS.none) = "" Then
+                If BlankCheckValue(row("irai_zip"), TypeS.Str) = "" Then
                     find = ""
                 Else
-                    find = "〒" & Mid(BlankCheckValue(row("irai_zip"), TypeS.none), 1, 3) & "-" & Mid(BlankCheckValue(row("irai_zip"), TypeS.none), 4)
+                    find = "〒" & Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(row("irai_zip"), TypeS.Str), 4)
                 End If
                 li.stringLC(find, posx + (1 + 3.2), posy + (17.55), 8, 1.6, 0.3)
 
                 '住所（行長８）（行数４）
-                find = BlankCheckValue(row("irai_add1"), TypeS.none) + vbCrLf + _
-                       BlankCheckValue(row("irai_add2"), TypeS.none)
+                find = BlankCheckValue(row("irai_add1"), TypeS.Str) + vbCrLf + _
+                       BlankCheckValue(row("irai_add2"), TypeS.Str)
                 li.stringLT(find, posx + (1), posy + (17.8), 9, 4.6, 0.6)
 
                 '住所２（会社／部署名）（行長８）
-                find = BlankCheckValue(row("irai_name2"), TypeS.none)
+                find = BlankCheckValue(row("irai_name2"), TypeS.Str)
                 li.stringLT(find, posx + (1), posy + (18.4), 9, 4.6, 0.3)
 
                 '氏名（行長９）
-                find = BlankCheckValue(row("irai_name"), TypeS.none) + " "
-                Select Case BlankCheckValue(row("irai_keisyo"), TypeS.none)
+                find = BlankCheckValue(row("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(row("irai_keisyo"), TypeS.Str)
                     Case "001"
                         find += "様"
                     Case "002"
@@ -965,37 +965,37 @@ Public Class Cpt_inkjet_collect
             find = ""
             '商品名１
             If row("print_flg1").ToString = "1" Then
-                find = BlankCheckValue(BlankCheckValue(row("syohin_name1"), TypeS.none) & IIf(BlankCheckValue(row("Syohin_su1"), TypeS.num) = 0, "", " × " & BlankCheckValue(row("Syohin_su1"), TypeS.num).ToString), TypeS.none)
+                find = BlankCheckValue(BlankCheckValue(row("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                 li.stringLT(find, posx + (1), posy + (19.1), 7, 7, 0.25)
             End If
 
             find = ""
             '商品名２
             If row("print_flg2").ToString = "1" Then
-                find = BlankCheckValue(BlankCheckValue(row("syohin_name2"), TypeS.none) & IIf(BlankCheckValue(row("Syohin_su2"), TypeS.num) = 0, "", " × " & BlankCheckValue(row("Syohin_su2"), TypeS.num).ToString), TypeS.none)
+                find = BlankCheckValue(BlankCheckValue(row("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                 li.stringLT(find, posx + (1), posy + (19.3), 7, 7, 0.25)
             End If
 
             find = ""
             '商品名３
             If row("print_flg3").ToString = "1" Then
-                find = BlankCheckValue(BlankCheckValue(row("syohin_name3"), TypeS.none) & IIf(BlankCheckValue(row("Syohin_su3"), TypeS.num) = 0, "", " × " & BlankCheckValue(row("Syohin_su3"), TypeS.num).ToString), TypeS.none)
+                find = BlankCheckValue(BlankCheckValue(row("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(row("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(row("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                 li.stringLT(find, posx + (1), posy + (19.5), 7, 7, 0.25)
             End If
 
             find = ""
             '摘要
             If row("tekiyo_print_kbn").ToString = "1" Then
-                find = BlankCheckValue(row("tekiyo"), TypeS.none).ToString
+                find = BlankCheckValue(row("tekiyo"), TypeS.Str).ToString
             End If
 
             '熨斗
             If row("nosi_print_kbn").ToString = "1" Then
                 If find = "" Then
-                    find = BlankCheckValue(row("nosi"), TypeS.none).ToString
+                    find = BlankCheckValue(row("nosi"), TypeS.Str).ToString
                 Else
-                    If BlankCheckValue(row("nosi"), TypeS.none).ToString <> "" Then
-                        find = find + "/" + BlankCheckValue(row("nosi"), TypeS.none).ToString
+                    If BlankCheckValue(row("nosi"), TypeS.Str).ToString <> "" Then
+                        find = find + "/" + BlankCheckValue(row("nosi"), TypeS.Str).ToString
                     Else
 
                     End If
@@ -1022,9 +1022,9 @@ Public Class Cpt_inkjet_collect
             End If
             If row("ukedt_print_kbn").ToString = "1" Then
                 '納品日付
-                li.stringCC(BlankCheckValue(row("ukedt_yy"), TypeS.none).ToString.PadLeft(4, " "c) & "年" & _
-                                   BlankCheckValue(row("ukedt_mm"), TypeS.none).ToString.PadLeft(2, " "c) & "月" & _
-                                   BlankCheckValue(row("ukedt_dd"), TypeS.none).ToString.PadLeft(2, " "c) & "日", posx + (7.2), posy + (15.65), 2.5, 0.6, 8)
+                li.stringCC(BlankCheckValue(row("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c) & "年" & _
+                                   BlankCheckValue(row("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c) & "月" & _
+                                   BlankCheckValue(row("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c) & "日", posx + (7.2), posy + (15.65), 2.5, 0.6, 8)
             End If
 
             If row("haitatu_print_kbn").ToString = "1" Then
@@ -1075,7 +1075,7 @@ Public Class Cpt_inkjet_collect
             End Select
 
             'LCD
-            find = BlankCheckValue(row("lcd"), TypeS.none)
+            find = BlankCheckValue(row("lcd"), TypeS.Str)
             li.stringLT(find, posx + (8.3), posy + (19.7), 8, 2.5, 0.3)
             li.stringLT("0120-01-9625", posx + (1.9), posy + (22.8), 8, 3.5, 0.5)
             ' Overlay items from fixb2print.xml are drawn last, on top of the form, at offsets

@@ -408,7 +408,7 @@ Public Class Cpt_label_yupacket
 
             '郵便番号
             wk_str = ""
-            wk_str = BlankCheckValue(dr("todoke_zip"), TypeS.String)
+            wk_str = BlankCheckValue(dr("todoke_zip"), TypeS.Str)
             ' One postcode character per box, 0.7 apart, for seven boxes. Characters past the
             ' string's end come back empty from Mid.
             clsld.stringLT(Mid(wk_str, 1, 1), xbasepos + 5.0, ybasepos + 0.2, 25, 0.6, 0.8)
@@ -420,18 +420,18 @@ Public Class Cpt_label_yupacket
             clsld.stringLT(Mid(wk_str, 7, 1), xbasepos + 9.2, ybasepos + 0.2, 25, 0.6, 0.8)
             ' 住所１ + 住所２ + 住所３
             wk_str = ""
-            wk_str = BlankCheckValue(dr("todoke_add1"), TypeS.String) + vbCrLf _
-          + BlankCheckValue(dr("todoke_add2"), TypeS.String) + vbCrLf _
-          + BlankCheckValue(dr("todoke_name2"), TypeS.String)
+            wk_str = BlankCheckValue(dr("todoke_add1"), TypeS.Str) + vbCrLf _
+          + BlankCheckValue(dr("todoke_add2"), TypeS.Str) + vbCrLf _
+          + BlankCheckValue(dr("todoke_name2"), TypeS.Str)
             clsld.stringLT(wk_str, xbasepos + 2.7, ybasepos + 1.0, 12, 7, 1.3)
 
             '名前
             wk_str = ""
-            wk_str = (BlankCheckValue(dr("todoke_name"), TypeS.String)) + " "
+            wk_str = (BlankCheckValue(dr("todoke_name"), TypeS.Str)) + " "
             ' The honorific is added only when a name exists. Unknown codes fall back to 様.
-            If BlankCheckValue(dr("todoke_name"), TypeS.String) = "" Then
+            If BlankCheckValue(dr("todoke_name"), TypeS.Str) = "" Then
             Else
-                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.String)
+                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                     Case "001"                     '001 様
                         wk_str = wk_str + "様"
                     Case "002"                     '002 御中
@@ -446,28 +446,28 @@ Public Class Cpt_label_yupacket
 
             '商品名（商品名１／商品名２／商品名３）
             wk_str = ""
-            If dr("print_flg1").ToString = "1" Then wk_str = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.String), TypeS.String)
-            If dr("print_flg2").ToString = "1" Then wk_str = wk_str + " / " + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.String), TypeS.String)
-            If dr("print_flg3").ToString = "1" Then wk_str = wk_str + " / " + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.String), TypeS.String)
+            If dr("print_flg1").ToString = "1" Then wk_str = BlankCheckValue(BlankCheckValue(dr("syohin_name1"), TypeS.Str), TypeS.Str)
+            If dr("print_flg2").ToString = "1" Then wk_str = wk_str + " / " + BlankCheckValue(BlankCheckValue(dr("syohin_name2"), TypeS.Str), TypeS.Str)
+            If dr("print_flg3").ToString = "1" Then wk_str = wk_str + " / " + BlankCheckValue(BlankCheckValue(dr("syohin_name3"), TypeS.Str), TypeS.Str)
             ' The line is skipped only when all three names are empty, whatever the print flags
             ' say.
-            If BlankCheckValue(dr("syohin_name1"), TypeS.String) = "" And BlankCheckValue(dr("syohin_name2"), TypeS.String) = "" And BlankCheckValue(dr("syohin_name3"), TypeS.String) = "" Then
+            If BlankCheckValue(dr("syohin_name1"), TypeS.Str) = "" And BlankCheckValue(dr("syohin_name2"), TypeS.Str) = "" And BlankCheckValue(dr("syohin_name3"), TypeS.Str) = "" Then
             Else
                 clsld.stringLT("品名 : " & wk_str, xbasepos + 2.7, ybasepos + 3.0, 8, 7, 0.4)
             End If
             '差出人・返還先
-            If BlankCheckValue(dr("haso_print_kbn"), TypeS.String).ToString = "1" Then
+            If BlankCheckValue(dr("haso_print_kbn"), TypeS.Str).ToString = "1" Then
 
                 clsld.stringLT("【差出人・返還先】", xbasepos + 4.5, ybasepos + 3.45, 8, 0, 0)
                 ' Any non-empty ypri_tori line replaces the company name, address and phone block.
-                If BlankCheckValue(dr("ypri_tori1"), TypeS.String).ToString = "" And BlankCheckValue(dr("ypri_tori2"), TypeS.String).ToString = "" And BlankCheckValue(dr("ypri_tori3"), TypeS.String).ToString = "" Then
-                    clsld.stringLT(BlankCheckValue(dr("company_name"), TypeS.String).ToString + " " + BlankCheckValue(dr("daihyo_name"), TypeS.String).ToString + vbCrLf + _
-                    BlankCheckValue(dr("company_add1"), TypeS.String).ToString + BlankCheckValue(dr("company_add2"), TypeS.String).ToString + vbCrLf + _
-                    "Tel " + BlankCheckValue(dr("company_tel"), TypeS.String).ToString, xbasepos + 4.5, ybasepos + 3.75, 8, 5.2, 1.5)
+                If BlankCheckValue(dr("ypri_tori1"), TypeS.Str).ToString = "" And BlankCheckValue(dr("ypri_tori2"), TypeS.Str).ToString = "" And BlankCheckValue(dr("ypri_tori3"), TypeS.Str).ToString = "" Then
+                    clsld.stringLT(BlankCheckValue(dr("company_name"), TypeS.Str).ToString + " " + BlankCheckValue(dr("daihyo_name"), TypeS.Str).ToString + vbCrLf + _
+                    BlankCheckValue(dr("company_add1"), TypeS.Str).ToString + BlankCheckValue(dr("company_add2"), TypeS.Str).ToString + vbCrLf + _
+                    "Tel " + BlankCheckValue(dr("company_tel"), TypeS.Str).ToString, xbasepos + 4.5, ybasepos + 3.75, 8, 5.2, 1.5)
                 Else
-                    clsld.stringLT(BlankCheckValue(dr("ypri_tori1"), TypeS.String).ToString + vbCrLf + _
-                    BlankCheckValue(dr("ypri_tori2"), TypeS.String).ToString + vbCrLf + _
-                    BlankCheckValue(dr("ypri_tori3"), TypeS.String).ToString, xbasepos + 4.5, ybasepos + 3.75, 8, 5.2, 1.5)
+                    clsld.stringLT(BlankCheckValue(dr("ypri_tori1"), TypeS.Str).ToString + vbCrLf + _
+                    BlankCheckValue(dr("ypri_tori2"), TypeS.Str).ToString + vbCrLf + _
+                    BlankCheckValue(dr("ypri_tori3"), TypeS.Str).ToString, xbasepos + 4.5, ybasepos + 3.75, 8, 5.2, 1.5)
 
                 End If
             End If

@@ -271,20 +271,20 @@ Public Class Cpt_laser_collect
                     For Each p_drw As DataRow In p_ds.Tables(0).Rows
                         ' Only entries with prtno 149 apply to this label. Each kept row becomes
                         ' ten strings, in the order the drawing loop indexes them.
-                        If BlankCheckValue(p_drw("prtno"), TypeS.String).ToString() = "149" Then
+                        If BlankCheckValue(p_drw("prtno"), TypeS.Str).ToString() = "149" Then
                             Dim dataString(9) As String
                             ' A missing column throws, and the load stops silently, keeping the
                             ' entries added so far.
-                            dataString(0) = BlankCheckValue(p_drw("prtno"), TypeS.String).ToString()
-                            dataString(1) = BlankCheckValue(p_drw("x"), TypeS.String).ToString()
-                            dataString(2) = BlankCheckValue(p_drw("y"), TypeS.String).ToString()
-                            dataString(3) = BlankCheckValue(p_drw("x1"), TypeS.String).ToString()
-                            dataString(4) = BlankCheckValue(p_drw("y1"), TypeS.String).ToString()
-                            dataString(5) = BlankCheckValue(p_drw("wid"), TypeS.String).ToString()
-                            dataString(6) = BlankCheckValue(p_drw("heig"), TypeS.String).ToString()
-                            dataString(7) = BlankCheckValue(p_drw("syurui"), TypeS.String).ToString()
-                            dataString(8) = BlankCheckValue(p_drw("moji"), TypeS.String).ToString()
-                            dataString(9) = BlankCheckValue(p_drw("mojisize"), TypeS.String).ToString()
+                            dataString(0) = BlankCheckValue(p_drw("prtno"), TypeS.Str).ToString()
+                            dataString(1) = BlankCheckValue(p_drw("x"), TypeS.Str).ToString()
+                            dataString(2) = BlankCheckValue(p_drw("y"), TypeS.Str).ToString()
+                            dataString(3) = BlankCheckValue(p_drw("x1"), TypeS.Str).ToString()
+                            dataString(4) = BlankCheckValue(p_drw("y1"), TypeS.Str).ToString()
+                            dataString(5) = BlankCheckValue(p_drw("wid"), TypeS.Str).ToString()
+                            dataString(6) = BlankCheckValue(p_drw("heig"), TypeS.Str).ToString()
+                            dataString(7) = BlankCheckValue(p_drw("syurui"), TypeS.Str).ToString()
+                            dataString(8) = BlankCheckValue(p_drw("moji"), TypeS.Str).ToString()
+                            dataString(9) = BlankCheckValue(p_drw("mojisize"), TypeS.Str).ToString()
                             fixprintdata.Add(dataString)
                         End If
                     Next p_drw
@@ -393,7 +393,7 @@ Public Class Cpt_laser_collect
                 pd1.stringCC("お問合せ", wksx + 2.5, wksy + 0.1, 1, 0.3, 5)
                 pd1.stringCC("伝票番号", wksx + 2.5, wksy + 0.3, 1, 0.2, 5)
 
-                Dim ls_toiawase As String = BlankCheckValue(ldrw_brew("toiawase"), TypeS.String)
+                Dim ls_toiawase As String = BlankCheckValue(ldrw_brew("toiawase"), TypeS.Str)
                 If ls_toiawase <> "" Then
                     ' toiawase must be empty or at least 12 characters long. A shorter value
                     ' throws out of PrintPage, since this line is not inside a Try. For example,
@@ -428,26 +428,26 @@ Public Class Cpt_laser_collect
                 pd1.stringLC("認", wksx + 8.5, wksy + 4, 7, 0, 0)
                 pd1.stringLC("済", wksx + 8.5, wksy + 4.25, 7, 0, 0)
 
-                pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("todoke_tel"), TypeS.String), wksx + 1, wksy + 0.7, 9, 2.5, 0.5)
+                pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("todoke_tel"), TypeS.Str), wksx + 1, wksy + 0.7, 9, 2.5, 0.5)
 
-                If BlankCheckValue(ldrw_brew("todoke_zip"), TypeS.String) = "" Then
+                If BlankCheckValue(ldrw_brew("todoke_zip"), TypeS.Str) = "" Then
                     ls_string = ""
                 Else
                     ' Mid returns an empty string past the end, so a short zip does not throw.
                     ' 9999999 gives 〒999-9999, and 12 gives 〒12-.
-                    ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("todoke_zip"), TypeS.String), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("todoke_zip"), TypeS.String), 4)
+                    ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("todoke_zip"), TypeS.Str), 4)
                 End If
                 pd1.stringLC(ls_string, wksx + 1 + 3, wksy + 0.7, 9, 1.5, 0.5)
 
-                ls_string = BlankCheckValue(ldrw_brew("todoke_add1"), TypeS.String) + vbNewLine + BlankCheckValue(ldrw_brew("todoke_add2"), TypeS.String)
+                ls_string = BlankCheckValue(ldrw_brew("todoke_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(ldrw_brew("todoke_add2"), TypeS.Str)
                 pd1.stringLT(ls_string, wksx + 1, wksy + 1, 10, 4.6, 1.1)
 
-                ls_string = BlankCheckValue(ldrw_brew("todoke_name2"), TypeS.String)
+                ls_string = BlankCheckValue(ldrw_brew("todoke_name2"), TypeS.Str)
                 pd1.stringLT(ls_string, wksx + 1, wksy + 2.1, 10, 5, 0.4)
-                ls_string = BlankCheckValue(ldrw_brew("todoke_name"), TypeS.String) + " "
+                ls_string = BlankCheckValue(ldrw_brew("todoke_name"), TypeS.Str) + " "
                 ' Honorific by code: 002 gives 御中, 003 gives 先生, and 001 or any other value gives
                 ' 様.
-                Select Case BlankCheckValue(ldrw_brew("todoke_keisyo"), TypeS.String)
+                Select Case BlankCheckValue(ldrw_brew("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         ls_string = ls_string & "様"
                     Case "002"
@@ -467,21 +467,21 @@ Public Class Cpt_laser_collect
                 If ldrw_brew("irai_id").ToString = ldrw_brew("todoke_id").ToString Then
                     Select Case ldrw_brew("irai_print_kbn").ToString
                         Case "1"
-                            pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("irai_tel"), TypeS.String), wksx + 1, wksy + 3, 8, 2.5, 0.3)
-                            If BlankCheckValue(ldrw_brew("irai_zip"), TypeS.String) = "" Then
+                            pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("irai_tel"), TypeS.Str), wksx + 1, wksy + 3, 8, 2.5, 0.3)
+                            If BlankCheckValue(ldrw_brew("irai_zip"), TypeS.Str) = "" Then
                                 ls_string = ""
                             Else
-                                ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.String), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.String), 4)
+                                ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.Str), 4)
                             End If
                             pd1.stringLC(ls_string, wksx + 1 + 3.2, wksy + 3, 8, 1.6, 0.3)
 
-                            ls_string = BlankCheckValue(ldrw_brew("irai_add1"), TypeS.String) + vbNewLine + BlankCheckValue(ldrw_brew("irai_add2"), TypeS.String)
+                            ls_string = BlankCheckValue(ldrw_brew("irai_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(ldrw_brew("irai_add2"), TypeS.Str)
                             pd1.stringLT(ls_string, wksx + 1, wksy + 3.3, 9, 4.6, 0.6)
 
-                            ls_string = BlankCheckValue(ldrw_brew("irai_name2"), TypeS.String)
+                            ls_string = BlankCheckValue(ldrw_brew("irai_name2"), TypeS.Str)
                             pd1.stringLT(ls_string, wksx + 1, wksy + 3.9, 9, 4.6, 0.3)
-                            ls_string = BlankCheckValue(ldrw_brew("irai_name"), TypeS.String) + " "
-                            Select Case BlankCheckValue(ldrw_brew("irai_keisyo"), TypeS.String)
+                            ls_string = BlankCheckValue(ldrw_brew("irai_name"), TypeS.Str) + " "
+                            Select Case BlankCheckValue(ldrw_brew("irai_keisyo"), TypeS.Str)
                                 Case "001"
                                     ls_string = ls_string & "様"
                                 Case "002"
@@ -494,41 +494,41 @@ Public Class Cpt_laser_collect
                             pd1.stringLT(ls_string, wksx + 1, wksy + 4.3, 10, 5, 0.4)
 
                         Case "2"
-                            pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("company_tel"), TypeS.String), wksx + 1, wksy + 3, 8, 2.5, 0.3)
-                            If BlankCheckValue(ldrw_brew("company_zip"), TypeS.String) = "" Then
+                            pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("company_tel"), TypeS.Str), wksx + 1, wksy + 3, 8, 2.5, 0.3)
+                            If BlankCheckValue(ldrw_brew("company_zip"), TypeS.Str) = "" Then
                                 ls_string = ""
                             Else
-                                ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("company_zip"), TypeS.String), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("company_zip"), TypeS.String), 4)
+                                ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("company_zip"), TypeS.Str), 4)
                             End If
                             pd1.stringLC(ls_string, wksx + 1 + 3.2, wksy + 3, 8, 1.6, 0.3)
 
-                            ls_string = BlankCheckValue(ldrw_brew("company_add1"), TypeS.String) + vbNewLine + BlankCheckValue(ldrw_brew("company_add2"), TypeS.String)
+                            ls_string = BlankCheckValue(ldrw_brew("company_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(ldrw_brew("company_add2"), TypeS.Str)
                             pd1.stringLT(ls_string, wksx + 1, wksy + 3.3, 9, 4.6, 0.6)
 
-                            ls_string = BlankCheckValue(ldrw_brew("company_name"), TypeS.String)
+                            ls_string = BlankCheckValue(ldrw_brew("company_name"), TypeS.Str)
                             pd1.stringLT(ls_string, wksx + 1, wksy + 3.9, 9, 4.6, 0.3)
-                            ls_string = BlankCheckValue(ldrw_brew("daihyo_name"), TypeS.String) + " "
+                            ls_string = BlankCheckValue(ldrw_brew("daihyo_name"), TypeS.Str) + " "
                             pd1.stringLT(ls_string, wksx + 1, wksy + 4.3, 10, 5, 0.4)
 
                     End Select
                 Else
                     ' When the ids differ, the customer is always printed as sender, whatever
                     ' irai_print_kbn holds.
-                    pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("irai_tel"), TypeS.String), wksx + 1, wksy + 3, 8, 2.5, 0.3)
-                    If BlankCheckValue(ldrw_brew("irai_zip"), TypeS.String) = "" Then
+                    pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("irai_tel"), TypeS.Str), wksx + 1, wksy + 3, 8, 2.5, 0.3)
+                    If BlankCheckValue(ldrw_brew("irai_zip"), TypeS.Str) = "" Then
                         ls_string = ""
                     Else
-                        ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.String), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.String), 4)
+                        ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.Str), 4)
                     End If
                     pd1.stringLC(ls_string, wksx + 1 + 3.2, wksy + 3, 8, 1.6, 0.3)
 
-                    ls_string = BlankCheckValue(ldrw_brew("irai_add1"), TypeS.String) + vbNewLine + BlankCheckValue(ldrw_brew("irai_add2"), TypeS.String)
+                    ls_string = BlankCheckValue(ldrw_brew("irai_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(ldrw_brew("irai_add2"), TypeS.Str)
                     pd1.stringLT(ls_string, wksx + 1, wksy + 3.3, 9, 4.6, 0.6)
 
-                    ls_string = BlankCheckValue(ldrw_brew("irai_name2"), TypeS.String)
+                    ls_string = BlankCheckValue(ldrw_brew("irai_name2"), TypeS.Str)
                     pd1.stringLT(ls_string, wksx + 1, wksy + 3.9, 9, 4.6, 0.3)
-                    ls_string = BlankCheckValue(ldrw_brew("irai_name"), TypeS.String) + " "
-                    Select Case BlankCheckValue(ldrw_brew("irai_keisyo"), TypeS.String)
+                    ls_string = BlankCheckValue(ldrw_brew("irai_name"), TypeS.Str) + " "
+                    Select Case BlankCheckValue(ldrw_brew("irai_keisyo"), TypeS.Str)
                         Case "001"
                             ls_string = ls_string & "様"
                         Case "002"
@@ -548,33 +548,33 @@ Public Class Cpt_laser_collect
                     ' A quantity of 0 prints the name alone; otherwise it prints name × quantity.
                     ' Queue rows with their own product names come from the query with quantity 0,
                     ' so only the names print.
-                    ls_string = BlankCheckValue(BlankCheckValue(ldrw_brew("syohin_name1"), TypeS.String) & IIf(BlankCheckValue(ldrw_brew("Syohin_su1"), TypeS.Integer) = 0, "", " × " & BlankCheckValue(ldrw_brew("Syohin_su1"), TypeS.Integer).ToString), TypeS.String)
+                    ls_string = BlankCheckValue(BlankCheckValue(ldrw_brew("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(ldrw_brew("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(ldrw_brew("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                     pd1.stringLT(ls_string, wksx + 1, wksy + 4.7, 7, 7, 0.25)
                 End If
 
                 ls_string = ""
                 If ldrw_brew("print_flg2").ToString = "1" Then
-                    ls_string = BlankCheckValue(BlankCheckValue(ldrw_brew("syohin_name2"), TypeS.String) & IIf(BlankCheckValue(ldrw_brew("Syohin_su2"), TypeS.Integer) = 0, "", " × " & BlankCheckValue(ldrw_brew("Syohin_su2"), TypeS.Integer).ToString), TypeS.String)
+                    ls_string = BlankCheckValue(BlankCheckValue(ldrw_brew("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(ldrw_brew("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(ldrw_brew("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                     pd1.stringLT(ls_string, wksx + 1, wksy + 4.9, 7, 7, 0.25)
                 End If
 
                 ls_string = ""
                 If ldrw_brew("print_flg3").ToString = "1" Then
-                    ls_string = BlankCheckValue(BlankCheckValue(ldrw_brew("syohin_name3"), TypeS.String) & IIf(BlankCheckValue(ldrw_brew("Syohin_su3"), TypeS.Integer) = 0, "", " × " & BlankCheckValue(ldrw_brew("Syohin_su3"), TypeS.Integer).ToString), TypeS.String)
+                    ls_string = BlankCheckValue(BlankCheckValue(ldrw_brew("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(ldrw_brew("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(ldrw_brew("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                     pd1.stringLT(ls_string, wksx + 1, wksy + 5.1, 7, 7, 0.25)
                 End If
                 ls_string = ""
                 If ldrw_brew("tekiyo_print_kbn").ToString = "1" Then
-                    ls_string = BlankCheckValue(ldrw_brew("tekiyo"), TypeS.String).ToString
+                    ls_string = BlankCheckValue(ldrw_brew("tekiyo"), TypeS.Str).ToString
                 End If
                 ' When both tekiyo and nosi are printed, they are joined with a slash. Either one
                 ' alone prints without a slash.
                 If ldrw_brew("nosi_print_kbn").ToString = "1" Then
                     If ls_string = "" Then
-                        ls_string = BlankCheckValue(ldrw_brew("nosi"), TypeS.String).ToString
+                        ls_string = BlankCheckValue(ldrw_brew("nosi"), TypeS.Str).ToString
                     Else
-                        If BlankCheckValue(ldrw_brew("nosi"), TypeS.String).ToString <> "" Then
-                            ls_string = ls_string & "/" & BlankCheckValue(ldrw_brew("nosi"), TypeS.String).ToString
+                        If BlankCheckValue(ldrw_brew("nosi"), TypeS.Str).ToString <> "" Then
+                            ls_string = ls_string & "/" & BlankCheckValue(ldrw_brew("nosi"), TypeS.Str).ToString
                         Else
                         End If
                     End If
@@ -582,7 +582,7 @@ Public Class Cpt_laser_collect
                 pd1.stringLT(ls_string, wksx + 1, wksy + 5.4, 7, 6, 0.25)
 
 
-                If (BlankCheckValue(ldrw_brew("siwake_cd").ToString, TypeS.String) = "") Then
+                If (BlankCheckValue(ldrw_brew("siwake_cd").ToString, TypeS.Str) = "") Then
                     ls_bb = ""
                 Else
                     ' siwake_cd must be empty or at least 7 characters long, and its first
@@ -621,7 +621,7 @@ Public Class Cpt_laser_collect
 
                     If ls_bb = "XXXXXX" Then
                         pd1.stringLC("X", wksx + 7.5, wksy + 6.8, 25, 0.7, 1.2)
-                    ElseIf Convert.ToInt64(BlankCheckValue(ls_bm, TypeS.Decimal)) > 39 Then
+                    ElseIf Convert.ToInt64(BlankCheckValue(ls_bm, TypeS.Num)) > 39 Then
 
                         pd1.stringCC("■", wksx + 7.1, wksy + 7.4, 0.6, 0.4, 10)
                         pd1.stringLC("B", wksx + 7.5, wksy + 6.8, 25, 0.7, 1.2)
@@ -643,22 +643,22 @@ Public Class Cpt_laser_collect
 
                 End Select
 
-                pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("todoke_tel"), TypeS.String), wksx + 1, wksy + 7.9, 11, 3.5, 0.5)
+                pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("todoke_tel"), TypeS.Str), wksx + 1, wksy + 7.9, 11, 3.5, 0.5)
 
-                If BlankCheckValue(ldrw_brew("todoke_zip"), TypeS.String) = "" Then
+                If BlankCheckValue(ldrw_brew("todoke_zip"), TypeS.Str) = "" Then
                     ls_string = ""
                 Else
-                    ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("todoke_zip"), TypeS.String), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("todoke_zip"), TypeS.String), 4)
+                    ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("todoke_zip"), TypeS.Str), 4)
                 End If
                 pd1.stringLC(ls_string, wksx + 1 + 3.8, wksy + 8, 9, 1.5, 0.5)
 
-                ls_string = BlankCheckValue(ldrw_brew("todoke_add1"), TypeS.String) + vbNewLine + BlankCheckValue(ldrw_brew("todoke_add2"), TypeS.String)
+                ls_string = BlankCheckValue(ldrw_brew("todoke_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(ldrw_brew("todoke_add2"), TypeS.Str)
                 pd1.stringLT(ls_string, wksx + 1, wksy + 8.3, 10, 4.6, 1.1)
 
-                ls_string = BlankCheckValue(ldrw_brew("todoke_name2"), TypeS.String)
+                ls_string = BlankCheckValue(ldrw_brew("todoke_name2"), TypeS.Str)
                 pd1.stringLT(ls_string, wksx + 1, wksy + 9.4, 10, 5, 0.4)
-                ls_string = BlankCheckValue(ldrw_brew("todoke_name"), TypeS.String) + " "
-                Select Case BlankCheckValue(ldrw_brew("todoke_keisyo"), TypeS.String)
+                ls_string = BlankCheckValue(ldrw_brew("todoke_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(ldrw_brew("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         ls_string = ls_string & "様"
                     Case "002"
@@ -675,21 +675,21 @@ Public Class Cpt_laser_collect
                 If ldrw_brew("irai_id").ToString = ldrw_brew("todoke_id").ToString Then
                     Select Case ldrw_brew("irai_print_kbn").ToString
                         Case "1"
-                            pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("irai_tel"), TypeS.String), wksx + 1, wksy + 10.3, 8, 2.5, 0.3)
-                            If BlankCheckValue(ldrw_brew("irai_zip"), TypeS.String) = "" Then
+                            pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("irai_tel"), TypeS.Str), wksx + 1, wksy + 10.3, 8, 2.5, 0.3)
+                            If BlankCheckValue(ldrw_brew("irai_zip"), TypeS.Str) = "" Then
                                 ls_string = ""
                             Else
-                                ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.String), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.String), 4)
+                                ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.Str), 4)
                             End If
                             pd1.stringLC(ls_string, wksx + 1 + 3.2, wksy + 10.3, 8, 1.6, 0.3)
 
-                            ls_string = BlankCheckValue(ldrw_brew("irai_add1"), TypeS.String) + vbNewLine + BlankCheckValue(ldrw_brew("irai_add2"), TypeS.String)
+                            ls_string = BlankCheckValue(ldrw_brew("irai_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(ldrw_brew("irai_add2"), TypeS.Str)
                             pd1.stringLT(ls_string, wksx + 1, wksy + 10.6, 9, 4.6, 0.6)
 
-                            ls_string = BlankCheckValue(ldrw_brew("irai_name2"), TypeS.String)
+                            ls_string = BlankCheckValue(ldrw_brew("irai_name2"), TypeS.Str)
                             pd1.stringLT(ls_string, wksx + 1, wksy + 11.2, 9, 4.6, 0.3)
-                            ls_string = BlankCheckValue(ldrw_brew("irai_name"), TypeS.String) + " "
-                            Select Case BlankCheckValue(ldrw_brew("irai_keisyo"), TypeS.String)
+                            ls_string = BlankCheckValue(ldrw_brew("irai_name"), TypeS.Str) + " "
+                            Select Case BlankCheckValue(ldrw_brew("irai_keisyo"), TypeS.Str)
                                 Case "001"
                                     ls_string = ls_string & "様"
                                 Case "002"
@@ -702,39 +702,39 @@ Public Class Cpt_laser_collect
                             pd1.stringLT(ls_string, wksx + 1, wksy + 11.6, 10, 5, 0.4)
 
                         Case "2"
-                            pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("company_tel"), TypeS.String), wksx + 1, wksy + 10.3, 8, 2.5, 0.3)
-                            If BlankCheckValue(ldrw_brew("company_zip"), TypeS.String) = "" Then
+                            pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("company_tel"), TypeS.Str), wksx + 1, wksy + 10.3, 8, 2.5, 0.3)
+                            If BlankCheckValue(ldrw_brew("company_zip"), TypeS.Str) = "" Then
                                 ls_string = ""
                             Else
-                                ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("company_zip"), TypeS.String), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("company_zip"), TypeS.String), 4)
+                                ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("company_zip"), TypeS.Str), 4)
                             End If
                             pd1.stringLC(ls_string, wksx + 1 + 3.2, wksy + 10.3, 8, 1.6, 0.3)
 
-                            ls_string = BlankCheckValue(ldrw_brew("company_add1"), TypeS.String) + vbNewLine + BlankCheckValue(ldrw_brew("company_add2"), TypeS.String)
+                            ls_string = BlankCheckValue(ldrw_brew("company_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(ldrw_brew("company_add2"), TypeS.Str)
                             pd1.stringLT(ls_string, wksx + 1, wksy + 10.6, 9, 4.6, 0.6)
 
-                            ls_string = BlankCheckValue(ldrw_brew("company_name"), TypeS.String)
+                            ls_string = BlankCheckValue(ldrw_brew("company_name"), TypeS.Str)
                             pd1.stringLT(ls_string, wksx + 1, wksy + 11.2, 9, 4.6, 0.3)
-                            ls_string = BlankCheckValue(ldrw_brew("daihyo_name"), TypeS.String) + " "
+                            ls_string = BlankCheckValue(ldrw_brew("daihyo_name"), TypeS.Str) + " "
                             pd1.stringLT(ls_string, wksx + 1, wksy + 11.6, 10, 5, 0.4)
 
                     End Select
                 Else
-                    pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("irai_tel"), TypeS.String), wksx + 1, wksy + 10.3, 8, 2.5, 0.3)
-                    If BlankCheckValue(ldrw_brew("irai_zip"), TypeS.String) = "" Then
+                    pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("irai_tel"), TypeS.Str), wksx + 1, wksy + 10.3, 8, 2.5, 0.3)
+                    If BlankCheckValue(ldrw_brew("irai_zip"), TypeS.Str) = "" Then
                         ls_string = ""
                     Else
-                        ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.String), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.String), 4)
+                        ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.Str), 4)
                     End If
                     pd1.stringLC(ls_string, wksx + 1 + 3.2, wksy + 10.3, 8, 1.6, 0.3)
 
-                    ls_string = BlankCheckValue(ldrw_brew("irai_add1"), TypeS.String) + vbNewLine + BlankCheckValue(ldrw_brew("irai_add2"), TypeS.String)
+                    ls_string = BlankCheckValue(ldrw_brew("irai_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(ldrw_brew("irai_add2"), TypeS.Str)
                     pd1.stringLT(ls_string, wksx + 1, wksy + 10.6, 9, 4.6, 0.6)
 
-                    ls_string = BlankCheckValue(ldrw_brew("irai_name2"), TypeS.String)
+                    ls_string = BlankCheckValue(ldrw_brew("irai_name2"), TypeS.Str)
                     pd1.stringLT(ls_string, wksx + 1, wksy + 11.2, 9, 4.6, 0.3)
-                    ls_string = BlankCheckValue(ldrw_brew("irai_name"), TypeS.String) + " "
-                    Select Case BlankCheckValue(ldrw_brew("irai_keisyo"), TypeS.String)
+                    ls_string = BlankCheckValue(ldrw_brew("irai_name"), TypeS.Str) + " "
+                    Select Case BlankCheckValue(ldrw_brew("irai_keisyo"), TypeS.Str)
                         Case "001"
                             ls_string = ls_string & "様"
                         Case "002"
@@ -753,28 +753,28 @@ Public Class Cpt_laser_collect
 
                 'ラベル出力
                 If ldrw_brew("print_flg1").ToString = "1" Then
-                    ls_string = BlankCheckValue(BlankCheckValue(ldrw_brew("syohin_name1"), TypeS.String) & IIf(BlankCheckValue(ldrw_brew("Syohin_su1"), TypeS.Integer) = 0, "", " × " & BlankCheckValue(ldrw_brew("Syohin_su1"), TypeS.Integer).ToString), TypeS.String)
+                    ls_string = BlankCheckValue(BlankCheckValue(ldrw_brew("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(ldrw_brew("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(ldrw_brew("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                     pd1.stringLT(ls_string, wksx + 1, wksy + 12, 8, 3.6, 0.45)
                 End If
 
                 If ldrw_brew("print_flg2").ToString = "1" Then
-                    ls_string = BlankCheckValue(BlankCheckValue(ldrw_brew("syohin_name2"), TypeS.String) & IIf(BlankCheckValue(ldrw_brew("Syohin_su2"), TypeS.Integer) = 0, "", " × " & BlankCheckValue(ldrw_brew("Syohin_su2"), TypeS.Integer).ToString), TypeS.String)
+                    ls_string = BlankCheckValue(BlankCheckValue(ldrw_brew("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(ldrw_brew("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(ldrw_brew("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                     pd1.stringLT(ls_string, wksx + 1, wksy + 12.4, 8, 3.6, 0.45)
                 End If
 
                 If ldrw_brew("print_flg3").ToString = "1" Then
-                    ls_string = BlankCheckValue(BlankCheckValue(ldrw_brew("syohin_name3"), TypeS.String) & IIf(BlankCheckValue(ldrw_brew("Syohin_su3"), TypeS.Integer) = 0, "", " × " & BlankCheckValue(ldrw_brew("Syohin_su3"), TypeS.Integer).ToString), TypeS.String)
+                    ls_string = BlankCheckValue(BlankCheckValue(ldrw_brew("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(ldrw_brew("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(ldrw_brew("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                     pd1.stringLT(ls_string, wksx + 1, wksy + 12.8, 8, 3.6, 0.45)
                 End If
 
                 ' This section prints tekiyo and nosi on separate lines instead of joining them.
                 If ldrw_brew("tekiyo_print_kbn").ToString = "1" Then
-                    ls_string = BlankCheckValue(ldrw_brew("tekiyo"), TypeS.String)
+                    ls_string = BlankCheckValue(ldrw_brew("tekiyo"), TypeS.Str)
                     pd1.stringLT(ls_string, wksx + 1, wksy + 13.3, 8, 3.6, 0.6)
                 End If
 
                 If ldrw_brew("nosi_print_kbn").ToString = "1" Then
-                    ls_string = BlankCheckValue(ldrw_brew("nosi"), TypeS.String)
+                    ls_string = BlankCheckValue(ldrw_brew("nosi"), TypeS.Str)
                     pd1.stringLT(ls_string, wksx + 1, wksy + 13.9, 8, 3.6, 0.3)
                 End If
 
@@ -798,9 +798,9 @@ Public Class Cpt_laser_collect
                 If ldrw_brew("ukedt_print_kbn").ToString = "1" Then
                     ' The month and day are left-padded with spaces, so a one-digit value keeps
                     ' the same width: 3 becomes " 3".
-                    pd1.stringCC(BlankCheckValue(ldrw_brew("ukedt_yy"), TypeS.String).ToString().PadLeft(4, " "c) & "年" & _
-                                    BlankCheckValue(ldrw_brew("ukedt_mm"), TypeS.String).ToString().PadLeft(2, " "c) & "月" & _
-                                    BlankCheckValue(ldrw_brew("ukedt_dd"), TypeS.String).ToString().PadLeft(2, " "c) & "日", wksx + 7.5, wksy + 8.2, 2.5, 0.6, 8)
+                    pd1.stringCC(BlankCheckValue(ldrw_brew("ukedt_yy"), TypeS.Str).ToString().PadLeft(4, " "c) & "年" & _
+                                    BlankCheckValue(ldrw_brew("ukedt_mm"), TypeS.Str).ToString().PadLeft(2, " "c) & "月" & _
+                                    BlankCheckValue(ldrw_brew("ukedt_dd"), TypeS.Str).ToString().PadLeft(2, " "c) & "日", wksx + 7.5, wksy + 8.2, 2.5, 0.6, 8)
                 End If
 
                 'お届け指定
@@ -850,26 +850,26 @@ Public Class Cpt_laser_collect
                 Dim lcl_dtTime1 As DateTime = Date.Today.AddDays(29)
                 pd1.stringLT("送り状使用期限 " & lcl_dtTime1.Year.ToString.Substring(2, 2) & "年" & lcl_dtTime1.Month.ToString("00") & "月" & lcl_dtTime1.Day.ToString("00") & "日迄", wksx + 1, wksy + 14.3, 7, 3.5, 0.3)
 
-                Dim ls_sendLCD As String = BlankCheckValue(ldrw_brew("lcd"), TypeS.String)
+                Dim ls_sendLCD As String = BlankCheckValue(ldrw_brew("lcd"), TypeS.Str)
 
                 pd1.stringLT("発店コード", wksx + 1, wksy + 14.6, 7, 1.7, 0.3)
                 pd1.stringLT(ls_sendLCD, wksx + 2.7, wksy + 14.6, 9, 2, 0.3)
 
-                pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("todoke_tel"), TypeS.String), wksx + 1, wksy + 16.2, 11, 3.5, 0.5)
-                If BlankCheckValue(ldrw_brew("todoke_zip"), TypeS.String) = "" Then
+                pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("todoke_tel"), TypeS.Str), wksx + 1, wksy + 16.2, 11, 3.5, 0.5)
+                If BlankCheckValue(ldrw_brew("todoke_zip"), TypeS.Str) = "" Then
                     ls_string = ""
                 Else
-                    ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("todoke_zip"), TypeS.String), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("todoke_zip"), TypeS.String), 4)
+                    ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("todoke_zip"), TypeS.Str), 4)
                 End If
                 pd1.stringLC(ls_string, wksx + 1 + 3.8, wksy + 16.3, 9, 1.5, 0.5)
 
-                ls_string = BlankCheckValue(ldrw_brew("todoke_add1"), TypeS.String) + vbNewLine + BlankCheckValue(ldrw_brew("todoke_add2"), TypeS.String)
+                ls_string = BlankCheckValue(ldrw_brew("todoke_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(ldrw_brew("todoke_add2"), TypeS.Str)
                 pd1.stringLT(ls_string, wksx + 1, wksy + 16.6, 10, 4.6, 1.1)
 
-                ls_string = BlankCheckValue(ldrw_brew("todoke_name2"), TypeS.String)
+                ls_string = BlankCheckValue(ldrw_brew("todoke_name2"), TypeS.Str)
                 pd1.stringLT(ls_string, wksx + 1, wksy + 17.7, 10, 5, 0.4)
-                ls_string = BlankCheckValue(ldrw_brew("todoke_name"), TypeS.String) + " "
-                Select Case BlankCheckValue(ldrw_brew("todoke_keisyo"), TypeS.String)
+                ls_string = BlankCheckValue(ldrw_brew("todoke_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(ldrw_brew("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         ls_string = ls_string & "様"
                     Case "002"
@@ -886,21 +886,21 @@ Public Class Cpt_laser_collect
                 If ldrw_brew("irai_id").ToString = ldrw_brew("todoke_id").ToString Then
                     Select Case ldrw_brew("irai_print_kbn").ToString
                         Case "1"
-                            pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("irai_tel"), TypeS.String), wksx + 1, wksy + 18.6, 8, 2.5, 0.3)
-                            If BlankCheckValue(ldrw_brew("irai_zip"), TypeS.String) = "" Then
+                            pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("irai_tel"), TypeS.Str), wksx + 1, wksy + 18.6, 8, 2.5, 0.3)
+                            If BlankCheckValue(ldrw_brew("irai_zip"), TypeS.Str) = "" Then
                                 ls_string = ""
                             Else
-                                ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.String), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.String), 4)
+                                ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.Str), 4)
                             End If
                             pd1.stringLC(ls_string, wksx + 1 + 3.2, wksy + 18.6, 8, 1.6, 0.3)
 
-                            ls_string = BlankCheckValue(ldrw_brew("irai_add1"), TypeS.String) + vbNewLine + BlankCheckValue(ldrw_brew("irai_add2"), TypeS.String)
+                            ls_string = BlankCheckValue(ldrw_brew("irai_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(ldrw_brew("irai_add2"), TypeS.Str)
                             pd1.stringLT(ls_string, wksx + 1, wksy + 18.9, 9, 4.6, 0.6)
 
-                            ls_string = BlankCheckValue(ldrw_brew("irai_name2"), TypeS.String)
+                            ls_string = BlankCheckValue(ldrw_brew("irai_name2"), TypeS.Str)
                             pd1.stringLT(ls_string, wksx + 1, wksy + 19.5, 9, 4.6, 0.3)
-                            ls_string = BlankCheckValue(ldrw_brew("irai_name"), TypeS.String) + " "
-                            Select Case BlankCheckValue(ldrw_brew("irai_keisyo"), TypeS.String)
+                            ls_string = BlankCheckValue(ldrw_brew("irai_name"), TypeS.Str) + " "
+                            Select Case BlankCheckValue(ldrw_brew("irai_keisyo"), TypeS.Str)
                                 Case "001"
                                     ls_string = ls_string & "様"
                                 Case "002"
@@ -914,39 +914,39 @@ Public Class Cpt_laser_collect
 
                         Case "2"
 
-                            pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("company_tel"), TypeS.String), wksx + 1, wksy + 18.6, 8, 2.5, 0.3)
-                            If BlankCheckValue(ldrw_brew("company_zip"), TypeS.String) = "" Then
+                            pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("company_tel"), TypeS.Str), wksx + 1, wksy + 18.6, 8, 2.5, 0.3)
+                            If BlankCheckValue(ldrw_brew("company_zip"), TypeS.Str) = "" Then
                                 ls_string = ""
                             Else
-                                ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("company_zip"), TypeS.String), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("company_zip"), TypeS.String), 4)
+                                ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("company_zip"), TypeS.Str), 4)
                             End If
                             pd1.stringLC(ls_string, wksx + 1 + 3.2, wksy + 18.6, 8, 1.6, 0.3)
 
-                            ls_string = BlankCheckValue(ldrw_brew("company_add1"), TypeS.String) + vbNewLine + BlankCheckValue(ldrw_brew("company_add2"), TypeS.String)
+                            ls_string = BlankCheckValue(ldrw_brew("company_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(ldrw_brew("company_add2"), TypeS.Str)
                             pd1.stringLT(ls_string, wksx + 1, wksy + 18.9, 9, 4.6, 0.6)
 
-                            ls_string = BlankCheckValue(ldrw_brew("company_name"), TypeS.String)
+                            ls_string = BlankCheckValue(ldrw_brew("company_name"), TypeS.Str)
                             pd1.stringLT(ls_string, wksx + 1, wksy + 19.5, 9, 4.6, 0.3)
-                            ls_string = BlankCheckValue(ldrw_brew("daihyo_name"), TypeS.String) + " "
+                            ls_string = BlankCheckValue(ldrw_brew("daihyo_name"), TypeS.Str) + " "
                             pd1.stringLT(ls_string, wksx + 1, wksy + 19.8, 10, 5, 0.4)
 
                     End Select
                 Else
-                    pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("irai_tel"), TypeS.String), wksx + 1, wksy + 18.6, 8, 2.5, 0.3)
-                    If BlankCheckValue(ldrw_brew("irai_zip"), TypeS.String) = "" Then
+                    pd1.stringLC("TEL." + BlankCheckValue(ldrw_brew("irai_tel"), TypeS.Str), wksx + 1, wksy + 18.6, 8, 2.5, 0.3)
+                    If BlankCheckValue(ldrw_brew("irai_zip"), TypeS.Str) = "" Then
                         ls_string = ""
                     Else
-                        ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.String), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.String), 4)
+                        ls_string = "〒" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(ldrw_brew("irai_zip"), TypeS.Str), 4)
                     End If
                     pd1.stringLC(ls_string, wksx + 1 + 3.2, wksy + 18.6, 8, 1.6, 0.3)
 
-                    ls_string = BlankCheckValue(ldrw_brew("irai_add1"), TypeS.String) + vbNewLine + BlankCheckValue(ldrw_brew("irai_add2"), TypeS.String)
+                    ls_string = BlankCheckValue(ldrw_brew("irai_add1"), TypeS.Str) + vbNewLine + BlankCheckValue(ldrw_brew("irai_add2"), TypeS.Str)
                     pd1.stringLT(ls_string, wksx + 1, wksy + 18.9, 9, 4.6, 0.6)
 
-                    ls_string = BlankCheckValue(ldrw_brew("irai_name2"), TypeS.String)
+                    ls_string = BlankCheckValue(ldrw_brew("irai_name2"), TypeS.Str)
                     pd1.stringLT(ls_string, wksx + 1, wksy + 19.5, 9, 4.6, 0.3)
-                    ls_string = BlankCheckValue(ldrw_brew("irai_name"), TypeS.String) + " "
-                    Select Case BlankCheckValue(ldrw_brew("irai_keisyo"), TypeS.String)
+                    ls_string = BlankCheckValue(ldrw_brew("irai_name"), TypeS.Str) + " "
+                    Select Case BlankCheckValue(ldrw_brew("irai_keisyo"), TypeS.Str)
                         Case "001"
                             ls_string = ls_string & "様"
                         Case "002"
@@ -963,31 +963,31 @@ Public Class Cpt_laser_collect
                 'ラベル出力
                 ls_string = ""
                 If ldrw_brew("print_flg1").ToString = "1" Then
-                    ls_string = BlankCheckValue(BlankCheckValue(ldrw_brew("syohin_name1"), TypeS.String) & IIf(BlankCheckValue(ldrw_brew("Syohin_su1"), TypeS.Integer) = 0, "", " × " & BlankCheckValue(ldrw_brew("Syohin_su1"), TypeS.Integer).ToString), TypeS.String)
+                    ls_string = BlankCheckValue(BlankCheckValue(ldrw_brew("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(ldrw_brew("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(ldrw_brew("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                     pd1.stringLT(ls_string, wksx + 1, wksy + 20.3, 7, 7, 0.25)
                 End If
 
                 ls_string = ""
                 If ldrw_brew("print_flg2").ToString = "1" Then
-                    ls_string = BlankCheckValue(BlankCheckValue(ldrw_brew("syohin_name2"), TypeS.String) & IIf(BlankCheckValue(ldrw_brew("Syohin_su2"), TypeS.Integer) = 0, "", " × " & BlankCheckValue(ldrw_brew("Syohin_su2"), TypeS.Integer).ToString), TypeS.String)
+                    ls_string = BlankCheckValue(BlankCheckValue(ldrw_brew("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(ldrw_brew("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(ldrw_brew("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                     pd1.stringLT(ls_string, wksx + 1, wksy + 20.5, 7, 7, 0.25)
                 End If
 
                 ls_string = ""
                 If ldrw_brew("print_flg3").ToString = "1" Then
-                    ls_string = BlankCheckValue(BlankCheckValue(ldrw_brew("syohin_name3"), TypeS.String) & IIf(BlankCheckValue(ldrw_brew("Syohin_su3"), TypeS.Integer) = 0, "", " × " & BlankCheckValue(ldrw_brew("Syohin_su3"), TypeS.Integer).ToString), TypeS.String)
+                    ls_string = BlankCheckValue(BlankCheckValue(ldrw_brew("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(ldrw_brew("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(ldrw_brew("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                     pd1.stringLT(ls_string, wksx + 1, wksy + 20.7, 7, 7, 0.25)
                 End If
                 ls_string = ""
                 If ldrw_brew("tekiyo_print_kbn").ToString = "1" Then
-                    ls_string = BlankCheckValue(ldrw_brew("tekiyo"), TypeS.String).ToString
+                    ls_string = BlankCheckValue(ldrw_brew("tekiyo"), TypeS.Str).ToString
                 End If
                 If ldrw_brew("nosi_print_kbn").ToString = "1" Then
                     If ls_string = "" Then
-                        ls_string = BlankCheckValue(ldrw_brew("nosi"), TypeS.String).ToString
+                        ls_string = BlankCheckValue(ldrw_brew("nosi"), TypeS.Str).ToString
                     Else
-                        If BlankCheckValue(ldrw_brew("nosi"), TypeS.String).ToString <> "" Then
-                            ls_string = ls_string & "/" & BlankCheckValue(ldrw_brew("nosi"), TypeS.String).ToString
+                        If BlankCheckValue(ldrw_brew("nosi"), TypeS.Str).ToString <> "" Then
+                            ls_string = ls_string & "/" & BlankCheckValue(ldrw_brew("nosi"), TypeS.Str).ToString
                         Else
                         End If
                     End If
@@ -1013,9 +1013,9 @@ Public Class Cpt_laser_collect
                 End If
 
                 If ldrw_brew("ukedt_print_kbn").ToString = "1" Then
-                    pd1.stringCC(BlankCheckValue(ldrw_brew("ukedt_yy"), TypeS.String).ToString().PadLeft(4, " "c) & "年" & _
-                            BlankCheckValue(ldrw_brew("ukedt_mm"), TypeS.String).ToString().PadLeft(2, " "c) & "月" & _
-                            BlankCheckValue(ldrw_brew("ukedt_dd"), TypeS.String).ToString().PadLeft(2, " "c) & "日", wksx + 7.5, wksy + 16.6, 2.5, 0.6, 8)
+                    pd1.stringCC(BlankCheckValue(ldrw_brew("ukedt_yy"), TypeS.Str).ToString().PadLeft(4, " "c) & "年" & _
+                            BlankCheckValue(ldrw_brew("ukedt_mm"), TypeS.Str).ToString().PadLeft(2, " "c) & "月" & _
+                            BlankCheckValue(ldrw_brew("ukedt_dd"), TypeS.Str).ToString().PadLeft(2, " "c) & "日", wksx + 7.5, wksy + 16.6, 2.5, 0.6, 8)
 
                 End If
 
@@ -1061,7 +1061,7 @@ Public Class Cpt_laser_collect
                         pd1.stringLC("なるべく早く冷凍室にお入れ下さい。", wksx + 8.6, wksy + 19.2, 5, 1.1, 0.6)
                 End Select
 
-                ls_sendLCD = BlankCheckValue(ldrw_brew("lcd"), TypeS.String)
+                ls_sendLCD = BlankCheckValue(ldrw_brew("lcd"), TypeS.Str)
                 pd1.stringLT("発店コード " & ls_sendLCD, wksx + 7.3, wksy + 21, 8, 2.5, 0.3)
 
                 If ldrw_brew("ukeno_print_kbn").ToString = "1" Then

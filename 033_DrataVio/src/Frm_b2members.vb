@@ -186,9 +186,9 @@ Public Class Frm_b2members : Implements cls.If_plugin
             ' If several rows match, the values from the last row remain on screen.
             For Each dr In ds.Tables(0).Rows
                 is_dbcd = dr("company_cd").ToString
-                txt_cust_eda.Text = BlankCheckValue(dr("b2members_eda"), TypeS.str).ToString
-                txt_custid.Text = BlankCheckValue(dr("b2members_id"), TypeS.str).ToString
-                txt_pass.Text = BlankCheckValue(dr("b2members_pass"), TypeS.str).ToString
+                txt_cust_eda.Text = BlankCheckValue(dr("b2members_eda"), TypeS.Str).ToString
+                txt_custid.Text = BlankCheckValue(dr("b2members_id"), TypeS.Str).ToString
+                txt_pass.Text = BlankCheckValue(dr("b2members_pass"), TypeS.Str).ToString
                 ' A DBNull value gives "", which equals Nothing in VB, so null, empty and unknown
                 ' codes all leave the radio buttons unchanged.
                 If (Not dr("coolreito_reizokbn").ToString = Nothing) Then

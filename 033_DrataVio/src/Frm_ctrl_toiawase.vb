@@ -239,17 +239,17 @@ Public Class Frm_ctrl_toiawase
                 fps_list.Cells(newRow, 0).Value = GetSyubetu(dRow("syubetu").ToString)
                 If dRow("wariatesu").ToString <> Nothing Then fps_list.Cells(newRow, 1).Value = Convert.ToDecimal(dRow("wariatesu"))
 
-                If BlankCheckValue(dRow("toiawase_s"), TypeS.S) <> "" Then
-                    fps_list.Cells(newRow, 2).Value = BlankCheckValue(dRow("toiawase_s"), TypeS.S)
+                If BlankCheckValue(dRow("toiawase_s"), TypeS.Str) <> "" Then
+                    fps_list.Cells(newRow, 2).Value = BlankCheckValue(dRow("toiawase_s"), TypeS.Str)
                     ' Column 8 keeps the stored start, which already has its check digit. Column 2
                     ' shows the same value until the user edits it.
-                    fps_list.Cells(newRow, 8).Value = BlankCheckValue(dRow("toiawase_s"), TypeS.S)
+                    fps_list.Cells(newRow, 8).Value = BlankCheckValue(dRow("toiawase_s"), TypeS.Str)
                 End If
-                If BlankCheckValue(dRow("toiawase_e"), TypeS.S) <> "" Then fps_list.Cells(newRow, 3).Value = BlankCheckValue(dRow("toiawase_e"), TypeS.S)
+                If BlankCheckValue(dRow("toiawase_e"), TypeS.Str) <> "" Then fps_list.Cells(newRow, 3).Value = BlankCheckValue(dRow("toiawase_e"), TypeS.Str)
                 ' End and current numbers are locked per cell. They are only ever derived by
                 ' SetToiawase.
                 fps_list.Cells(newRow, 3).Locked = True
-                If BlankCheckValue(dRow("toiawase"), TypeS.S) <> "" Then fps_list.Cells(newRow, 4).Value = BlankCheckValue(dRow("toiawase"), TypeS.S)
+                If BlankCheckValue(dRow("toiawase"), TypeS.Str) <> "" Then fps_list.Cells(newRow, 4).Value = BlankCheckValue(dRow("toiawase"), TypeS.Str)
                 fps_list.Cells(newRow, 4).Locked = True
 
                 If dRow("riyokigen").ToString <> Nothing Then
@@ -268,9 +268,9 @@ Public Class Frm_ctrl_toiawase
 
                 If dRow("wariatesu1").ToString <> Nothing Then fps_list.Cells(newRow, 10).Value = Convert.ToDecimal(dRow("wariatesu1"))
 
-                If BlankCheckValue(dRow("toiawase_s1"), TypeS.S) <> "" Then fps_list.Cells(newRow, 11).Value = BlankCheckValue(dRow("toiawase_s1"), TypeS.S)
+                If BlankCheckValue(dRow("toiawase_s1"), TypeS.Str) <> "" Then fps_list.Cells(newRow, 11).Value = BlankCheckValue(dRow("toiawase_s1"), TypeS.Str)
 
-                If BlankCheckValue(dRow("toiawase_e1"), TypeS.S) <> "" Then fps_list.Cells(newRow, 12).Value = BlankCheckValue(dRow("toiawase_e1"), TypeS.S)
+                If BlankCheckValue(dRow("toiawase_e1"), TypeS.Str) <> "" Then fps_list.Cells(newRow, 12).Value = BlankCheckValue(dRow("toiawase_e1"), TypeS.Str)
 
                 newRow += 1
 
@@ -307,7 +307,7 @@ Public Class Frm_ctrl_toiawase
         For i = 0 To fps_list.RowCount - 1
 
             '開始番号チェック
-            If BlankCheckValue(fps_list.Cells(i, 1).Value, TypeS.T).ToString <> "0" AndAlso BlankCheckValue(fps_list.Cells(i, 2).Value, TypeS.S).ToString = "" Then
+            If BlankCheckValue(fps_list.Cells(i, 1).Value, TypeS.Num).ToString <> "0" AndAlso BlankCheckValue(fps_list.Cells(i, 2).Value, TypeS.Str).ToString = "" Then
                 MessageBox.Show((i + 1).ToString & "行目の開始番号が入力されていません。", "確認")
                 fps_list.SetActiveCell(i, 2)
                 fp_list.Select()
@@ -315,7 +315,7 @@ Public Class Frm_ctrl_toiawase
             End If
 
             '割当て数チェック
-            If BlankCheckValue(fps_list.Cells(i, 1).Value, TypeS.T).ToString = "0" AndAlso BlankCheckValue(fps_list.Cells(i, 2).Value, TypeS.S).ToString <> "" Then
+            If BlankCheckValue(fps_list.Cells(i, 1).Value, TypeS.Num).ToString = "0" AndAlso BlankCheckValue(fps_list.Cells(i, 2).Value, TypeS.Str).ToString <> "" Then
                 MessageBox.Show((i + 1).ToString & "行目の割当数が入力されていません。", "確認")
                 fps_list.SetActiveCell(i, 1)
                 fp_list.Select()
@@ -323,7 +323,7 @@ Public Class Frm_ctrl_toiawase
             End If
 
             '開始番号2チェック
-            If BlankCheckValue(fps_list.Cells(i, 10).Value, TypeS.T).ToString <> "0" AndAlso BlankCheckValue(fps_list.Cells(i, 11).Value, TypeS.S).ToString = "" Then
+            If BlankCheckValue(fps_list.Cells(i, 10).Value, TypeS.Num).ToString <> "0" AndAlso BlankCheckValue(fps_list.Cells(i, 11).Value, TypeS.Str).ToString = "" Then
                 MessageBox.Show((i + 1).ToString & "行目の開始番号2が入力されていません。", "確認")
                 fps_list.SetActiveCell(i, 10)
                 fp_list.Select()
@@ -331,7 +331,7 @@ Public Class Frm_ctrl_toiawase
             End If
 
             '割当て数2チェック
-            If BlankCheckValue(fps_list.Cells(i, 10).Value, TypeS.T).ToString = "0" AndAlso BlankCheckValue(fps_list.Cells(i, 11).Value, TypeS.S).ToString <> "" Then
+            If BlankCheckValue(fps_list.Cells(i, 10).Value, TypeS.Num).ToString = "0" AndAlso BlankCheckValue(fps_list.Cells(i, 11).Value, TypeS.Str).ToString <> "" Then
                 MessageBox.Show((i + 1).ToString & "行目の割当数2が入力されていません。", "確認")
                 fps_list.SetActiveCell(i, 10)
                 fp_list.Select()
@@ -411,9 +411,9 @@ Public Class Frm_ctrl_toiawase
 
             ' The start is taken from hidden column 8 (with check digit), not from what was typed
             ' in column 2.
-            DBTOISTART_CD = BlankCheckValue(fps_list.Cells(i, 8).Value, TypeS.S)
-            DBTOIEND_NO = BlankCheckValue(fps_list.Cells(i, 3).Value, TypeS.S)
-            DBTOI_NO = BlankCheckValue(fps_list.Cells(i, 4).Value, TypeS.S)
+            DBTOISTART_CD = BlankCheckValue(fps_list.Cells(i, 8).Value, TypeS.Str)
+            DBTOIEND_NO = BlankCheckValue(fps_list.Cells(i, 3).Value, TypeS.Str)
+            DBTOI_NO = BlankCheckValue(fps_list.Cells(i, 4).Value, TypeS.Str)
 
 
             If fps_list.Cells(i, 10).Value = Nothing Then
@@ -422,8 +422,8 @@ Public Class Frm_ctrl_toiawase
                 DBTOI_CD2 = fps_list.Cells(i, 10).Value.ToString
             End If
 
-            DBTOISTART_NO2 = BlankCheckValue(fps_list.Cells(i, 11).Value, TypeS.S)
-            DBTOIEND_NO2 = BlankCheckValue(fps_list.Cells(i, 12).Value, TypeS.S)
+            DBTOISTART_NO2 = BlankCheckValue(fps_list.Cells(i, 11).Value, TypeS.Str)
+            DBTOIEND_NO2 = BlankCheckValue(fps_list.Cells(i, 12).Value, TypeS.Str)
 
 
             If fps_list.Cells(i, 5).Value = Nothing Then
@@ -433,7 +433,7 @@ Public Class Frm_ctrl_toiawase
                 DBKIGEN = Convert.ToDateTime(fps_list.Cells(i, 5).Value).ToString("yyyy/MM/dd")
             End If
 
-            DBTOI_ID = BlankCheckValue(fps_list.Cells(i, 9).Value, TypeS.S)
+            DBTOI_ID = BlankCheckValue(fps_list.Cells(i, 9).Value, TypeS.Str)
 
             sArrParamName = New String() {"", "", "", "", "", "", "", "", "", "", "", "", ""}
             sArrParam = New String() {"", "", "", "", "", "", "", "", "", "", "", "", ""}
@@ -603,7 +603,7 @@ Public Class Frm_ctrl_toiawase
                         mod_flg = True
 
                         '空の場合、他の項目も空とする
-                        If BlankCheckValue(fps_list.Cells(.ActiveRowIndex, .ActiveColumnIndex).Value, TypeS.T) = 0 Then
+                        If BlankCheckValue(fps_list.Cells(.ActiveRowIndex, .ActiveColumnIndex).Value, TypeS.Num) = 0 Then
                             fps_list.Cells(.ActiveRowIndex, 3).ResetValue()
                             fps_list.Cells(.ActiveRowIndex, 4).ResetValue()
                         Else
@@ -620,7 +620,7 @@ Public Class Frm_ctrl_toiawase
                         mod_flg = True
 
                         '空の場合、他の項目も空とする
-                        If BlankCheckValue(fps_list.Cells(.ActiveRowIndex, 2).Value, TypeS.S) = "" Then
+                        If BlankCheckValue(fps_list.Cells(.ActiveRowIndex, 2).Value, TypeS.Str) = "" Then
                             fps_list.Cells(.ActiveRowIndex, 3).ResetValue()
                             fps_list.Cells(.ActiveRowIndex, 4).ResetValue()
                             ' Clearing the start also clears the stored start in column 8, so the
@@ -674,7 +674,7 @@ Public Class Frm_ctrl_toiawase
                         mod_flg = True
 
                         '空の場合、他の項目も空とする
-                        If BlankCheckValue(fps_list.Cells(.ActiveRowIndex, .ActiveColumnIndex).Value, TypeS.T) = 0 Then
+                        If BlankCheckValue(fps_list.Cells(.ActiveRowIndex, .ActiveColumnIndex).Value, TypeS.Num) = 0 Then
                             fps_list.Cells(.ActiveRowIndex, 11).ResetValue()
                             fps_list.Cells(.ActiveRowIndex, 12).ResetValue()
                         Else
@@ -691,7 +691,7 @@ Public Class Frm_ctrl_toiawase
                         mod_flg = True
 
                         '空の場合、他の項目も空とする
-                        If BlankCheckValue(fps_list.Cells(.ActiveRowIndex, 11).Value, TypeS.S) = "" Then
+                        If BlankCheckValue(fps_list.Cells(.ActiveRowIndex, 11).Value, TypeS.Str) = "" Then
                             fps_list.Cells(.ActiveRowIndex, 12).ResetValue()
                         Else
                             Dim tmp As String
@@ -794,8 +794,8 @@ Public Class Frm_ctrl_toiawase
 
             For Each dRow As DataRow In tmpDs.Tables(0).Rows
 
-                ListGyosya.Add(BlankCheckValue(dRow("gyosya_cd"), TypeS.S))
-                cbo_gyosya.Items.Add(BlankCheckValue(dRow("gyosya_name"), TypeS.S))
+                ListGyosya.Add(BlankCheckValue(dRow("gyosya_cd"), TypeS.Str))
+                cbo_gyosya.Items.Add(BlankCheckValue(dRow("gyosya_name"), TypeS.Str))
 
             Next
 
@@ -1048,7 +1048,7 @@ Public Class Frm_ctrl_toiawase
                             End If
                             fps_list.Cells(Ct, 9).Value = row.TOI_ID
                         End If
-                        If BlankCheckValue(fps_list.Cells(Ct, 2).Value, TypeS.S).ToString <> "" Then
+                        If BlankCheckValue(fps_list.Cells(Ct, 2).Value, TypeS.Str).ToString <> "" Then
                             ' A record whose first 11 digits equal the current start is also
                             ' refused as already imported.
                             If fps_list.Cells(Ct, 2).Value.ToString.Substring(0, 11) = row.TOI_NO.ToString.Substring(0, 11) Then

@@ -381,7 +381,7 @@ Public Class Frm_yprikihon
         ls_para(25) = "@dai_koza_name"
         ' The text is converted to katakana and then to half-width. For example, "あいう" becomes
         ' "アイウ" and then "ｱｲｳ".
-        ls_params(25) = StrConv(StrConv(BlankCheckValue(txt_meigi.Text.Trim, TypeS.Text).ToString(), vbKatakana), vbNarrow)
+        ls_params(25) = StrConv(StrConv(BlankCheckValue(txt_meigi.Text.Trim, TypeS.Str).ToString(), vbKatakana), vbNarrow)
 
 
         ls_para(26) = "@company_cd"
@@ -435,18 +435,18 @@ Public Class Frm_yprikihon
 
                     End If
                 End If
-                txt_l1.Text = BlankCheckValue(row.Item("ypri_tori1"), TypeS.Text).ToString
-                txt_l2.Text = BlankCheckValue(row.Item("ypri_tori2"), TypeS.Text).ToString
-                txt_l3.Text = BlankCheckValue(row.Item("ypri_tori3"), TypeS.Text).ToString
-                txt_kok1.Text = BlankCheckValue(row.Item("kok1"), TypeS.Text).ToString
-                txt_kok2.Text = BlankCheckValue(row.Item("kok2"), TypeS.Text).ToString
-                txt_kok3.Text = BlankCheckValue(row.Item("kok3"), TypeS.Text).ToString
-                txt_kok4.Text = BlankCheckValue(row.Item("kok4"), TypeS.Text).ToString
-                txt_kokname1.Text = BlankCheckValue(row.Item("kokname1"), TypeS.Text).ToString
-                txt_kokname2.Text = BlankCheckValue(row.Item("kokname2"), TypeS.Text).ToString
+                txt_l1.Text = BlankCheckValue(row.Item("ypri_tori1"), TypeS.Str).ToString
+                txt_l2.Text = BlankCheckValue(row.Item("ypri_tori2"), TypeS.Str).ToString
+                txt_l3.Text = BlankCheckValue(row.Item("ypri_tori3"), TypeS.Str).ToString
+                txt_kok1.Text = BlankCheckValue(row.Item("kok1"), TypeS.Str).ToString
+                txt_kok2.Text = BlankCheckValue(row.Item("kok2"), TypeS.Str).ToString
+                txt_kok3.Text = BlankCheckValue(row.Item("kok3"), TypeS.Str).ToString
+                txt_kok4.Text = BlankCheckValue(row.Item("kok4"), TypeS.Str).ToString
+                txt_kokname1.Text = BlankCheckValue(row.Item("kokname1"), TypeS.Str).ToString
+                txt_kokname2.Text = BlankCheckValue(row.Item("kokname2"), TypeS.Str).ToString
 
                 ' Both an empty value and "0" select the postal account.
-                If BlankCheckValue(row.Item("bank_yutyo_kbn"), TypeS.Text).ToString = "0" Or BlankCheckValue(row.Item("bank_yutyo_kbn"), TypeS.Text).ToString = "" Then
+                If BlankCheckValue(row.Item("bank_yutyo_kbn"), TypeS.Str).ToString = "0" Or BlankCheckValue(row.Item("bank_yutyo_kbn"), TypeS.Str).ToString = "" Then
                     rb_yutyo.Checked = True
                     rb_bank.Checked = False
                 Else
@@ -454,39 +454,39 @@ Public Class Frm_yprikihon
                     rb_bank.Checked = True
                 End If
 
-                txt_company_yubinaccount_no2.Text = BlankCheckValue(row.Item("yubinaccount_no"), TypeS.Text).ToString
-                If BlankCheckValue(row.Item("bank_kbn"), TypeS.Text).ToString = "" Then
+                txt_company_yubinaccount_no2.Text = BlankCheckValue(row.Item("yubinaccount_no"), TypeS.Str).ToString
+                If BlankCheckValue(row.Item("bank_kbn"), TypeS.Str).ToString = "" Then
                     ' The text is converted to an index. A non-numeric value, or one outside 0–6,
                     ' raises an exception here, which this method does not catch.
                     cmb_bank.SelectedIndex = "0"
                 Else
-                    cmb_bank.SelectedIndex = BlankCheckValue(row.Item("bank_kbn"), TypeS.Text).ToString
+                    cmb_bank.SelectedIndex = BlankCheckValue(row.Item("bank_kbn"), TypeS.Str).ToString
 
                 End If
 
-                txt_bankname.Text = BlankCheckValue(row.Item("bank_name"), TypeS.Text).ToString
-                txt_sitenname.Text = BlankCheckValue(row.Item("bank_siten_name"), TypeS.Text).ToString
-                txt_kinyucd.Text = BlankCheckValue(row.Item("bank_cd"), TypeS.Text).ToString
-                txt_sitencd.Text = BlankCheckValue(row.Item("bank_siten_cd"), TypeS.Text).ToString
-                If BlankCheckValue(row.Item("koza_kbn"), TypeS.Text).ToString = "" Then
+                txt_bankname.Text = BlankCheckValue(row.Item("bank_name"), TypeS.Str).ToString
+                txt_sitenname.Text = BlankCheckValue(row.Item("bank_siten_name"), TypeS.Str).ToString
+                txt_kinyucd.Text = BlankCheckValue(row.Item("bank_cd"), TypeS.Str).ToString
+                txt_sitencd.Text = BlankCheckValue(row.Item("bank_siten_cd"), TypeS.Str).ToString
+                If BlankCheckValue(row.Item("koza_kbn"), TypeS.Str).ToString = "" Then
                     cmb_syubetu.SelectedIndex = "0"
                 Else
                     ' Valid values are 0–3, matching the four items.
-                    cmb_syubetu.SelectedIndex = BlankCheckValue(row.Item("koza_kbn"), TypeS.Text).ToString
+                    cmb_syubetu.SelectedIndex = BlankCheckValue(row.Item("koza_kbn"), TypeS.Str).ToString
 
                 End If
 
-                txt_bankkoza.Text = BlankCheckValue(row.Item("bank_koza_no"), TypeS.Text).ToString
-                txt_company_zip.Text = BlankCheckValue(row.Item("dai_yubin"), TypeS.Text).ToString
-                txt_company_add1.Text = BlankCheckValue(row.Item("dai_add1"), TypeS.Text).ToString
-                txt_company_add2.Text = BlankCheckValue(row.Item("dai_add2"), TypeS.Text).ToString
-                txt_company_name.Text = BlankCheckValue(row.Item("dai_add3"), TypeS.Text).ToString
-                txt_company_tel.Text = BlankCheckValue(row.Item("dai_tel"), TypeS.Text).ToString
-                txt_daihyo_name.Text = BlankCheckValue(row.Item("dai_name"), TypeS.Text).ToString
+                txt_bankkoza.Text = BlankCheckValue(row.Item("bank_koza_no"), TypeS.Str).ToString
+                txt_company_zip.Text = BlankCheckValue(row.Item("dai_yubin"), TypeS.Str).ToString
+                txt_company_add1.Text = BlankCheckValue(row.Item("dai_add1"), TypeS.Str).ToString
+                txt_company_add2.Text = BlankCheckValue(row.Item("dai_add2"), TypeS.Str).ToString
+                txt_company_name.Text = BlankCheckValue(row.Item("dai_add3"), TypeS.Str).ToString
+                txt_company_tel.Text = BlankCheckValue(row.Item("dai_tel"), TypeS.Str).ToString
+                txt_daihyo_name.Text = BlankCheckValue(row.Item("dai_name"), TypeS.Str).ToString
 
                 ' This applies the same conversion as the save, so a loaded name matches what
                 ' would be written back.
-                txt_meigi.Text = StrConv(StrConv(BlankCheckValue(row.Item("dai_koza_name"), TypeS.Text).ToString(), vbKatakana), vbNarrow)
+                txt_meigi.Text = StrConv(StrConv(BlankCheckValue(row.Item("dai_koza_name"), TypeS.Str).ToString(), vbKatakana), vbNarrow)
 
             Next
 
@@ -508,7 +508,7 @@ Public Class Frm_yprikihon
                     For Each row As DataRow In lds_print.Tables(0).Rows
                         ' Only the first row's moji is read, with the prefix removed. A read
                         ' failure leaves the box empty.
-                        txt_uketuke.Text = BlankCheckValue(row.Item("moji"), TypeS.Text).ToString().Replace("受付局：", "")
+                        txt_uketuke.Text = BlankCheckValue(row.Item("moji"), TypeS.Str).ToString().Replace("受付局：", "")
                         Exit For
 
 

@@ -37,7 +37,7 @@ Public Class Cls_amazon_import
             Return False
         Else
             For Each DtRow As DataRow In Ds.Tables(0).Rows
-                filepath = BlankCheckValue(DtRow("amazon_filepath"), TypeS.type_s)
+                filepath = BlankCheckValue(DtRow("amazon_filepath"), TypeS.Str)
                 ' DBNull.ToString gives "", and VB treats "" as equal to Nothing, so this skips
                 ' empty values.
                 If Not DtRow("sellerId").ToString() = Nothing Then
@@ -111,7 +111,7 @@ Public Class Cls_amazon_import
                 lineIndex = 0
                 For Each wkstr_bunkatu As String In fields
                     '書込み用バッファに値を設定
-                    wkStr(lineIndex) = "'" & CheckMojiretu(BlankCheckValue(wkstr_bunkatu, TypeS.type_s).ToString) & "'"
+                    wkStr(lineIndex) = "'" & CheckMojiretu(BlankCheckValue(wkstr_bunkatu, TypeS.Str).ToString) & "'"
                     lineIndex += 1
                 Next
                 '書込み用バッファの間に“,“を設定
@@ -224,8 +224,8 @@ Public Class Cls_amazon_import
                     Dim intKingaku As Decimal = 0 '商品単価
                     Dim intwari As Decimal = 0 '割っていいか
 
-                    intTanka = Convert.ToDecimal(BlankCheckValue(DtRow("item-price"), TypeS.type_d)) '商品合計金額
-                    intAll = Convert.ToDecimal(BlankCheckValue(DtRow("quantity-purchased"), TypeS.type_d)) '数量
+                    intTanka = Convert.ToDecimal(BlankCheckValue(DtRow("item-price"), TypeS.Num)) '商品合計金額
+                    intAll = Convert.ToDecimal(BlankCheckValue(DtRow("quantity-purchased"), TypeS.Num)) '数量
                     If Not intAll = 0 Then
                         intwari = intTanka Mod intAll
                         If intwari = 0 Then
@@ -235,7 +235,7 @@ Public Class Cls_amazon_import
                     str_goodsinfo &= vbCrLf & "数量：" & intAll.ToString("#,##0")
                     str_goodsinfo &= vbCrLf & "単価：" & intKingaku.ToString("#,##0") & "円"
                     str_goodsinfo &= vbCrLf & "商品合計額：" & intTanka.ToString("#,##0") & "円"
-                    str_goodsinfo &= vbCrLf & "送料：" & Convert.ToDecimal(BlankCheckValue(DtRow("shipping-price"), TypeS.type_d)).ToString("#,##0") & "円"
+                    str_goodsinfo &= vbCrLf & "送料：" & Convert.ToDecimal(BlankCheckValue(DtRow("shipping-price"), TypeS.Num)).ToString("#,##0") & "円"
                     If Not DtRow("scheduled-delivery-start-date").ToString() = Nothing Then
                         Dim haiso_d As String
                         ' The start date is assumed to hold at least 16 characters, date then
@@ -264,7 +264,7 @@ Public Class Cls_amazon_import
                     End If
                     ' Unlike the other amounts, the gift wrap price is shown without number
                     ' formatting.
-                    str_goodsinfo &= vbCrLf & "ギフト包装代金：" & BlankCheckValue(DtRow("gift-wrap-price"), TypeS.type_d).ToString() & "円"
+                    str_goodsinfo &= vbCrLf & "ギフト包装代金：" & BlankCheckValue(DtRow("gift-wrap-price"), TypeS.Num).ToString() & "円"
                     If Not DtRow("gift-message-text").ToString() = Nothing Then
                         str_goodsinfo &= vbCrLf & "ギフトメッセージ：" & DtRow("gift-message-text").ToString()
                     Else
@@ -324,7 +324,7 @@ Public Class Cls_amazon_import
             Return False
         Else
             For Each DtRow As DataRow In Ds.Tables(0).Rows
-                i_ken = Convert.ToInt64(BlankCheckValue(DtRow("kensu"), TypeS.type_l))
+                i_ken = Convert.ToInt64(BlankCheckValue(DtRow("kensu"), TypeS.Num))
             Next
         End If
         '処理日付

@@ -245,7 +245,7 @@ Partial Public Class Frm_import_mail
 
         ' With several rows the last one wins. With no rows the footer text is left unchanged.
         For Each dataRow As DataRow In myDS.Tables(0).Rows
-            txt_ec_footer.Text = BlankCheckValue(dataRow.Item("eccube_footer"), TypeS.String)
+            txt_ec_footer.Text = BlankCheckValue(dataRow.Item("eccube_footer"), TypeS.Str)
         Next
 
     End Sub

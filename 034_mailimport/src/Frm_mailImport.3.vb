@@ -65,12 +65,12 @@ Partial Public Class Frm_mailImport
         ' With no company row, the checkbox and time keep their designer values; with several, the
         ' last row wins.
         For Each Row As DataRow In dsAuto.Tables(0).Rows
-            If BlankCheckValue(Row("autoimport"), TypeS.TypeString) = "1" Then
+            If BlankCheckValue(Row("autoimport"), TypeS.Str) = "1" Then
                 chk_auto.Checked = True
             Else
                 chk_auto.Checked = False
             End If
-            txt_time.Text = CType(BlankCheckValue(Row("autoimport_time"), TypeS.TypeDate), String)
+            txt_time.Text = CType(BlankCheckValue(Row("autoimport_time"), TypeS.Str), String)
 
         Next
         dsAuto.Dispose()
@@ -134,7 +134,7 @@ Partial Public Class Frm_mailImport
         For Each Row As DataRow In ds.Tables(0).Rows
             fps_import.RowCount = fps_import.RowCount + 1
             Dim mybutton As New FarPoint.Win.Spread.CellType.ButtonCellType
-            mybutton.Text = BlankCheckValue(Row("denno"), TypeS.TypeString).ToString
+            mybutton.Text = BlankCheckValue(Row("denno"), TypeS.Str).ToString
 
             ' Column 0 becomes a button labelled with the order number only when the mail was
             ' imported (impflg not "0") and matching buy rows still exist; otherwise it stays
@@ -152,15 +152,15 @@ Partial Public Class Frm_mailImport
                 End If
 
             End If
-            fps_import.Cells(rowcnt, 7).Value = BlankCheckValue(Row("denno"), TypeS.TypeString).ToString
-            fps_import.Cells(rowcnt, 8).Value = BlankCheckValue(Row("den_toroku_dt"), TypeS.TypeString).ToString
-            fps_import.Cells(rowcnt, 2).Value = BlankCheckValue(Row("sendtime"), TypeS.TypeString).ToString
-            fps_import.Cells(rowcnt, 3).Value = BlankCheckValue(Row("mailfilter"), TypeS.TypeString).ToString
-            fps_import.Cells(rowcnt, 4).Value = BlankCheckValue(Row("subject"), TypeS.TypeString).ToString
+            fps_import.Cells(rowcnt, 7).Value = BlankCheckValue(Row("denno"), TypeS.Str).ToString
+            fps_import.Cells(rowcnt, 8).Value = BlankCheckValue(Row("den_toroku_dt"), TypeS.Str).ToString
+            fps_import.Cells(rowcnt, 2).Value = BlankCheckValue(Row("sendtime"), TypeS.Str).ToString
+            fps_import.Cells(rowcnt, 3).Value = BlankCheckValue(Row("mailfilter"), TypeS.Str).ToString
+            fps_import.Cells(rowcnt, 4).Value = BlankCheckValue(Row("subject"), TypeS.Str).ToString
             ' With no stored error message, the status is a normal end only if imported and buy
             ' rows exist; a mail not imported, or whose buy rows are gone, shows the order-deleted
             ' message.
-            If BlankCheckValue(Row("errmsg"), TypeS.TypeString).ToString = "" Then
+            If BlankCheckValue(Row("errmsg"), TypeS.Str).ToString = "" Then
                 If Row("kensu") <> 0 And Row("impflg") <> "0" Then
                     fps_import.Cells(rowcnt, 5).Value = "正常終了"
                 Else
@@ -168,11 +168,11 @@ Partial Public Class Frm_mailImport
                 End If
 
             Else
-                fps_import.Cells(rowcnt, 5).Value = BlankCheckValue(Row("errmsg"), TypeS.TypeString).ToString
+                fps_import.Cells(rowcnt, 5).Value = BlankCheckValue(Row("errmsg"), TypeS.Str).ToString
             End If
 
-            fps_import.Cells(rowcnt, 6).Value = BlankCheckValue(Row("fromadd"), TypeS.TypeString).ToString
-            fps_import.Cells(rowcnt, 9).Value = BlankCheckValue(Row("id"), TypeS.TypeString).ToString
+            fps_import.Cells(rowcnt, 6).Value = BlankCheckValue(Row("fromadd"), TypeS.Str).ToString
+            fps_import.Cells(rowcnt, 9).Value = BlankCheckValue(Row("id"), TypeS.Str).ToString
             fps_import.Cells(rowcnt, 10).Value = Row("importdt")
             rowcnt += 1
         Next

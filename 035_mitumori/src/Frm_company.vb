@@ -401,8 +401,8 @@ Public Class Frm_company
         Dim ttax_rates As Decimal
         ' The percent is stored as a fraction: "8" gives 0.08. A value of 0 leaves ttax_rates at
         ' 0.
-        If CDec(BlankCheckValue(txt_tax_rates.Text, TypeS.Number)) <> 0 Then
-            ttax_rates = CDec(BlankCheckValue(txt_tax_rates.Text, TypeS.Number)) / 100
+        If CDec(BlankCheckValue(txt_tax_rates.Text, TypeS.Num)) <> 0 Then
+            ttax_rates = CDec(BlankCheckValue(txt_tax_rates.Text, TypeS.Num)) / 100
         End If
 
         '初期シーズン
@@ -436,7 +436,7 @@ Public Class Frm_company
         Dim tyukoukigen As String
         ' A period of 0, such as "00", is stored as Nothing. Any other value is stored as typed,
         ' for example "07".
-        If BlankCheckValue(txt_yukoukigen.Text, TypeS.Int) = 0 Then
+        If BlankCheckValue(txt_yukoukigen.Text, TypeS.Num) = 0 Then
             tyukoukigen = Nothing
         Else
             tyukoukigen = txt_yukoukigen.Text
@@ -988,9 +988,9 @@ Public Class Frm_company
         ClsGloval.gdt_kijun = ClsGloval.gdt_season
 
         '消費税率
-        If CDec(BlankCheckValue(txt_tax_rates.Text, TypeS.Number)) <> 0 Then
+        If CDec(BlankCheckValue(txt_tax_rates.Text, TypeS.Num)) <> 0 Then
             ' Same scale as the stored rate: "10" gives 0.10, and 0 gives 0.
-            ClsGloval.gde_tax = CDec(BlankCheckValue(txt_tax_rates.Text, TypeS.Number)) / 100
+            ClsGloval.gde_tax = CDec(BlankCheckValue(txt_tax_rates.Text, TypeS.Num)) / 100
         Else
             ClsGloval.gde_tax = 0
         End If

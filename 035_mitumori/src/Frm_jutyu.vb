@@ -470,9 +470,9 @@ Public Class Frm_jutyu
             For Each dtrow As DataRow In rsdataset.Tables(0).Rows
                 If row_i = 0 Then
                     lbl_cust_cd.Text = dtrow("Customer_id").ToString
-                    lbl_cust_name.Text = BlankCheckValue(dtrow("Customer_name"), TypeS.TypeString)
+                    lbl_cust_name.Text = BlankCheckValue(dtrow("Customer_name"), TypeS.Str)
                     dtp_jutyu_dt.Value = Convert.ToDateTime(dtrow("jutyu_dt")).Date
-                    txt_kenmei.Text = BlankCheckValue(dtrow("kenmei"), TypeS.TypeString)
+                    txt_kenmei.Text = BlankCheckValue(dtrow("kenmei"), TypeS.Str)
                     dtp_seikyu_dt.Value = Convert.ToDateTime(dtrow("seikyu_dt")).Date
                     dtp_nouhin_dt.Value = Convert.ToDateTime(dtrow("nouhin_dt")).Date
                     dtp_seikyu_yotei_dt.Value = Convert.ToDateTime(dtrow("seikyu_yotei_dt")).Date
@@ -483,9 +483,9 @@ Public Class Frm_jutyu
                     Else
                         Me.cbo_siharaijouken.SelectedIndex = ListSiharai.IndexOf(dtrow("siharaijouken").ToString())
                     End If
-                    txt_biko1.Text = BlankCheckValue(dtrow("biko1"), TypeS.TypeString)
-                    txt_biko2.Text = BlankCheckValue(dtrow("biko2"), TypeS.TypeString)
-                    txt_biko3.Text = BlankCheckValue(dtrow("biko3"), TypeS.TypeString)
+                    txt_biko1.Text = BlankCheckValue(dtrow("biko1"), TypeS.Str)
+                    txt_biko2.Text = BlankCheckValue(dtrow("biko2"), TypeS.Str)
+                    txt_biko3.Text = BlankCheckValue(dtrow("biko3"), TypeS.Str)
                     lbl_tax_kbn.Text = dtrow("tax_kbn").ToString
                     lbl_taxkbn_name.Text = GetTaxKbnName(dtrow("tax_kbn").ToString)
                     lbl_tax_rate.Text = (Convert.ToDecimal(dtrow("tax_rate")) * 100).ToString("##0")
@@ -504,18 +504,18 @@ Public Class Frm_jutyu
                 End If
 
                 fps_list.AddRows(row_i, 1)
-                fps_list.Cells(row_i, 0).Value = BlankCheckValue(dtrow("koumoku"), TypeS.TypeString)
-                fps_list.Cells(row_i, 1).Value = BlankCheckValue(dtrow("syohin_cd"), TypeS.TypeString)
-                fps_list.Cells(row_i, 3).Value = BlankCheckValue(dtrow("syohin_name"), TypeS.TypeString)
-                fps_list.Cells(row_i, 5).Value = BlankCheckValue(dtrow("suryo"), TypeS.TypeDecimal)
-                fps_list.Cells(row_i, 6).Value = BlankCheckValue(dtrow("tani"), TypeS.TypeString)
-                fps_list.Cells(row_i, 7).Value = BlankCheckValue(dtrow("tanka"), TypeS.TypeDecimal)
-                fps_list.Cells(row_i, 8).Value = BlankCheckValue(dtrow("amount"), TypeS.TypeDecimal)
+                fps_list.Cells(row_i, 0).Value = BlankCheckValue(dtrow("koumoku"), TypeS.Str)
+                fps_list.Cells(row_i, 1).Value = BlankCheckValue(dtrow("syohin_cd"), TypeS.Str)
+                fps_list.Cells(row_i, 3).Value = BlankCheckValue(dtrow("syohin_name"), TypeS.Str)
+                fps_list.Cells(row_i, 5).Value = BlankCheckValue(dtrow("suryo"), TypeS.Num)
+                fps_list.Cells(row_i, 6).Value = BlankCheckValue(dtrow("tani"), TypeS.Str)
+                fps_list.Cells(row_i, 7).Value = BlankCheckValue(dtrow("tanka"), TypeS.Num)
+                fps_list.Cells(row_i, 8).Value = BlankCheckValue(dtrow("amount"), TypeS.Num)
                 ' A row_no marks the row as stored. Flag 0 means unchanged since loading, so a
                 ' save only updates its sort_no.
                 fps_list.Cells(row_i, 9).Value = dtrow("row_no")
                 fps_list.Cells(row_i, 10).Value = 0
-                fps_list.Cells(row_i, 11).Value = BlankCheckValue(dtrow("syo_flg"), TypeS.TypeString)
+                fps_list.Cells(row_i, 11).Value = BlankCheckValue(dtrow("syo_flg"), TypeS.Str)
                 row_i += 1
 
             Next
@@ -579,7 +579,7 @@ Public Class Frm_jutyu
                 Dim tax_rate As Decimal = 0
                 ' lbl_tax_rate holds a whole percent, so "10" is stored as 0.1. Fractions of a
                 ' percent do not survive, because the label is built with "##0".
-                tax_rate = Convert.ToDecimal(BlankCheckValue(lbl_tax_rate.Text, TypeS.TypeDecimal)) / 100
+                tax_rate = Convert.ToDecimal(BlankCheckValue(lbl_tax_rate.Text, TypeS.Num)) / 100
 
                 Dim ls_flg As String = ""
                 If ckb_seikyu.Checked = True Then
@@ -753,7 +753,7 @@ Public Class Frm_jutyu
                 ' the grid after inserts and deletes. Rows without row_no are inserted, rows
                 ' flagged 1 get a full update, and the rest only get their sort_no.
                 For i As Integer = 0 To fps_list.RowCount - 4
-                    If BlankCheckValue(fps_list.Cells(i, 9).Value, TypeS.TypeString).ToString = "" Then
+                    If BlankCheckValue(fps_list.Cells(i, 9).Value, TypeS.Str).ToString = "" Then
 
                         ReDim sqlParm(14)
                         ReDim sqlValue(14)
@@ -777,23 +777,23 @@ Public Class Frm_jutyu
                         sqlParm(4) = "sort_no"
                         sqlValue(4) = (i + 1).ToString
                         sqlParm(5) = "koumoku"
-                        sqlValue(5) = BlankCheckValue(fps_list.Cells(i, 0).Value, TypeS.TypeString)
+                        sqlValue(5) = BlankCheckValue(fps_list.Cells(i, 0).Value, TypeS.Str)
                         sqlParm(6) = "syohin_cd"
-                        sqlValue(6) = BlankCheckValue(fps_list.Cells(i, 1).Value, TypeS.TypeString)
+                        sqlValue(6) = BlankCheckValue(fps_list.Cells(i, 1).Value, TypeS.Str)
                         sqlParm(7) = "syohin_name"
-                        sqlValue(7) = BlankCheckValue(fps_list.Cells(i, 3).Value, TypeS.TypeString)
+                        sqlValue(7) = BlankCheckValue(fps_list.Cells(i, 3).Value, TypeS.Str)
                         sqlParm(8) = "suryo"
-                        sqlValue(8) = BlankCheckValue(fps_list.Cells(i, 5).Value, TypeS.TypeDecimal)
+                        sqlValue(8) = BlankCheckValue(fps_list.Cells(i, 5).Value, TypeS.Num)
                         sqlParm(9) = "tanka"
-                        sqlValue(9) = BlankCheckValue(fps_list.Cells(i, 7).Value, TypeS.TypeDecimal)
+                        sqlValue(9) = BlankCheckValue(fps_list.Cells(i, 7).Value, TypeS.Num)
 
                         sqlParm(10) = "amount"
-                        sqlValue(10) = BlankCheckValue(fps_list.Cells(i, 8).Value, TypeS.TypeDecimal)
+                        sqlValue(10) = BlankCheckValue(fps_list.Cells(i, 8).Value, TypeS.Num)
 
                         sqlParm(11) = "tani"
-                        sqlValue(11) = BlankCheckValue(fps_list.Cells(i, 6).Value, TypeS.TypeString)
+                        sqlValue(11) = BlankCheckValue(fps_list.Cells(i, 6).Value, TypeS.Str)
                         sqlParm(12) = "syo_flg"
-                        sqlValue(12) = BlankCheckValue(fps_list.Cells(i, 11).Value, TypeS.TypeString)
+                        sqlValue(12) = BlankCheckValue(fps_list.Cells(i, 11).Value, TypeS.Str)
                         sqlParm(13) = "toroku_dt"
                         sqlValue(13) = dt_now.ToString("yyyy/MM/dd HH:mm:ss")
                         sqlParm(14) = "koshin_dt"
@@ -815,21 +815,21 @@ Public Class Frm_jutyu
                             sqlValue(0) = (i + 1).ToString
 
                             sqlParm(1) = "koumoku"
-                            sqlValue(1) = BlankCheckValue(fps_list.Cells(i, 0).Value, TypeS.TypeString)
+                            sqlValue(1) = BlankCheckValue(fps_list.Cells(i, 0).Value, TypeS.Str)
                             sqlParm(2) = "syohin_cd"
-                            sqlValue(2) = BlankCheckValue(fps_list.Cells(i, 1).Value, TypeS.TypeString)
+                            sqlValue(2) = BlankCheckValue(fps_list.Cells(i, 1).Value, TypeS.Str)
                             sqlParm(3) = "syohin_name"
-                            sqlValue(3) = BlankCheckValue(fps_list.Cells(i, 3).Value, TypeS.TypeString)
+                            sqlValue(3) = BlankCheckValue(fps_list.Cells(i, 3).Value, TypeS.Str)
                             sqlParm(4) = "suryo"
-                            sqlValue(4) = BlankCheckValue(fps_list.Cells(i, 5).Value, TypeS.TypeDecimal)
+                            sqlValue(4) = BlankCheckValue(fps_list.Cells(i, 5).Value, TypeS.Num)
                             sqlParm(5) = "tanka"
-                            sqlValue(5) = BlankCheckValue(fps_list.Cells(i, 7).Value, TypeS.TypeDecimal)
+                            sqlValue(5) = BlankCheckValue(fps_list.Cells(i, 7).Value, TypeS.Num)
                             sqlParm(6) = "amount"
-                            sqlValue(6) = BlankCheckValue(fps_list.Cells(i, 8).Value, TypeS.TypeDecimal)
+                            sqlValue(6) = BlankCheckValue(fps_list.Cells(i, 8).Value, TypeS.Num)
                             sqlParm(7) = "tani"
-                            sqlValue(7) = BlankCheckValue(fps_list.Cells(i, 6).Value, TypeS.TypeString)
+                            sqlValue(7) = BlankCheckValue(fps_list.Cells(i, 6).Value, TypeS.Str)
                             sqlParm(8) = "syo_flg"
-                            sqlValue(8) = BlankCheckValue(fps_list.Cells(i, 11).Value, TypeS.TypeString)
+                            sqlValue(8) = BlankCheckValue(fps_list.Cells(i, 11).Value, TypeS.Str)
 
                             sqlParm(9) = "koshin_dt"
                             sqlValue(9) = dt_now.ToString("yyyy/MM/dd HH:mm:ss")
@@ -1077,8 +1077,8 @@ Public Class Frm_jutyu
             For Each dtrow As DataRow In rsdataset.Tables(0).Rows
                 If row_i = 0 Then
                     lbl_cust_cd.Text = dtrow("Customer_id").ToString
-                    lbl_cust_name.Text = BlankCheckValue(dtrow("Customer_name"), TypeS.TypeString)
-                    txt_kenmei.Text = BlankCheckValue(dtrow("kenmei"), TypeS.TypeString)
+                    lbl_cust_name.Text = BlankCheckValue(dtrow("Customer_name"), TypeS.Str)
+                    txt_kenmei.Text = BlankCheckValue(dtrow("kenmei"), TypeS.Str)
                     If ListSiharai.IndexOf(dtrow("siharaijouken").ToString()) < 0 Then
                         Me.cbo_siharaijouken.SelectedIndex = 0
                     Else
@@ -1094,17 +1094,17 @@ Public Class Frm_jutyu
                 End If
 
                 fps_list.AddRows(row_i, 1)
-                fps_list.Cells(row_i, 0).Value = BlankCheckValue(dtrow("koumoku"), TypeS.TypeString)
-                fps_list.Cells(row_i, 1).Value = BlankCheckValue(dtrow("syohin_cd"), TypeS.TypeString)
-                fps_list.Cells(row_i, 3).Value = BlankCheckValue(dtrow("syohin_name"), TypeS.TypeString)
-                fps_list.Cells(row_i, 5).Value = BlankCheckValue(dtrow("suryo"), TypeS.TypeDecimal)
-                fps_list.Cells(row_i, 6).Value = BlankCheckValue(dtrow("tani"), TypeS.TypeString)
-                fps_list.Cells(row_i, 7).Value = BlankCheckValue(dtrow("tanka"), TypeS.TypeDecimal)
-                fps_list.Cells(row_i, 8).Value = BlankCheckValue(dtrow("amount"), TypeS.TypeDecimal)
+                fps_list.Cells(row_i, 0).Value = BlankCheckValue(dtrow("koumoku"), TypeS.Str)
+                fps_list.Cells(row_i, 1).Value = BlankCheckValue(dtrow("syohin_cd"), TypeS.Str)
+                fps_list.Cells(row_i, 3).Value = BlankCheckValue(dtrow("syohin_name"), TypeS.Str)
+                fps_list.Cells(row_i, 5).Value = BlankCheckValue(dtrow("suryo"), TypeS.Num)
+                fps_list.Cells(row_i, 6).Value = BlankCheckValue(dtrow("tani"), TypeS.Str)
+                fps_list.Cells(row_i, 7).Value = BlankCheckValue(dtrow("tanka"), TypeS.Num)
+                fps_list.Cells(row_i, 8).Value = BlankCheckValue(dtrow("amount"), TypeS.Num)
                 ' Copied rows have no row_no and carry flag 1. Saving inserts them as new lines of
                 ' this order, and ue_preupdate does not drop them as blank.
                 fps_list.Cells(row_i, 10).Value = 1
-                fps_list.Cells(row_i, 11).Value = BlankCheckValue(dtrow("syo_flg"), TypeS.TypeString)
+                fps_list.Cells(row_i, 11).Value = BlankCheckValue(dtrow("syo_flg"), TypeS.Str)
 
                 row_i += 1
 
@@ -1214,7 +1214,7 @@ Public Class Frm_jutyu
                 Dim frm As New Frm_search_jutyu_meisai
                 frm.custcd = lbl_cust_cd.Text
                 frm.custname = lbl_cust_name.Text
-                frm.syoname = BlankCheckValue(fps_list.Cells(e.Row, 3).Value, TypeS.TypeString).ToString
+                frm.syoname = BlankCheckValue(fps_list.Cells(e.Row, 3).Value, TypeS.Str).ToString
                 frm.ShowDialog()
 
                 If frm.DialogResult <> Windows.Forms.DialogResult.OK Then
@@ -1373,7 +1373,7 @@ Public Class Frm_jutyu
                     If originalval <> fps_list.Cells(.ActiveRowIndex, .ActiveColumnIndex).Value Then
 
                         Dim syohincd As String
-                        syohincd = BlankCheckValue(fps_list.Cells(.ActiveRowIndex, .ActiveColumnIndex).Value, TypeS.TypeString)
+                        syohincd = BlankCheckValue(fps_list.Cells(.ActiveRowIndex, .ActiveColumnIndex).Value, TypeS.Str)
 
                         ' Clearing the code clears name, unit and price, and sets flag "1" so a
                         ' name can be typed freely.
@@ -1493,8 +1493,8 @@ Public Class Frm_jutyu
         Dim ldec_tanka As Decimal
         Dim ldec_amount As Decimal
 
-        ldec_suryo = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(row, 5).Value, TypeS.TypeDecimal))
-        ldec_tanka = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(row, 7).Value, TypeS.TypeDecimal))
+        ldec_suryo = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(row, 5).Value, TypeS.Num))
+        ldec_tanka = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(row, 7).Value, TypeS.Num))
 
         ldec_amount = ldec_suryo * ldec_tanka
         ldec_amount = f_calchasusyori(ldec_amount, 0, lbl_t_hasusyori.Text)
@@ -1511,7 +1511,7 @@ Public Class Frm_jutyu
         Dim ldec_syokei As Decimal
 
         For i As Integer = 0 To fps_list.RowCount - 4
-            ldec_syokei += Convert.ToDecimal(BlankCheckValue(fps_list.Cells(i, 8).Value, TypeS.TypeDecimal))
+            ldec_syokei += Convert.ToDecimal(BlankCheckValue(fps_list.Cells(i, 8).Value, TypeS.Num))
         Next
 
         fps_list.Cells(fps_list.RowCount - 3, 8).Value = ldec_syokei
@@ -1525,8 +1525,8 @@ Public Class Frm_jutyu
         Dim ldec_tax As Decimal
         Dim ldec_gokei As Decimal
 
-        ldec_syokei = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(fps_list.RowCount - 3, 8).Value, TypeS.TypeDecimal))
-        ldec_tax = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(fps_list.RowCount - 2, 8).Value, TypeS.TypeDecimal))
+        ldec_syokei = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(fps_list.RowCount - 3, 8).Value, TypeS.Num))
+        ldec_tax = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(fps_list.RowCount - 2, 8).Value, TypeS.Num))
 
         ' For example, a subtotal of 10,000 plus tax of 1,000 gives 11,000.
         ldec_gokei = ldec_syokei + ldec_tax
@@ -1544,9 +1544,9 @@ Public Class Frm_jutyu
         Dim lsdec_syokei As Decimal
         Dim ldec_tax As Decimal
 
-        ldec_tax_rate = Convert.ToDecimal(BlankCheckValue(lbl_tax_rate.Text, TypeS.TypeDecimal) / 100)
+        ldec_tax_rate = Convert.ToDecimal(BlankCheckValue(lbl_tax_rate.Text, TypeS.Num) / 100)
 
-        lsdec_syokei = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(fps_list.RowCount - 3, 8).Value, TypeS.TypeDecimal))
+        lsdec_syokei = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(fps_list.RowCount - 3, 8).Value, TypeS.Num))
 
         Select Case lbl_tax_kbn.Text
 
@@ -1581,7 +1581,7 @@ Public Class Frm_jutyu
 
             wf_calc_amount(i)
 
-            ldec_syokei += Convert.ToDecimal(BlankCheckValue(fps_list.Cells(i, 8).Value, TypeS.TypeDecimal))
+            ldec_syokei += Convert.ToDecimal(BlankCheckValue(fps_list.Cells(i, 8).Value, TypeS.Num))
 
         Next
 
@@ -1672,8 +1672,8 @@ Public Class Frm_jutyu
 
             For Each dtrow As DataRow In rsdataset.Tables(0).Rows
 
-                ListSiharai.Add(BlankCheckValue(dtrow("nyukin_cd"), TypeS.TypeString))
-                cbo_siharaijouken.Items.Add(BlankCheckValue(dtrow("nyukin_name"), TypeS.TypeString))
+                ListSiharai.Add(BlankCheckValue(dtrow("nyukin_cd"), TypeS.Str))
+                cbo_siharaijouken.Items.Add(BlankCheckValue(dtrow("nyukin_name"), TypeS.Str))
             Next
 
             cbo_siharaijouken.SelectedIndex = 0
@@ -1986,9 +1986,9 @@ Public Class Frm_jutyu
             Exit Sub
         End If
 
-        Select_Customer(BlankCheckValue(items(0).Customer_id, TypeS.TypeString).ToString,
-                                                        BlankCheckValue(items(0).Customer_name, TypeS.TypeString).ToString,
-                                                        BlankCheckValue(items(0).Customer_add1, TypeS.TypeString).ToString)
+        Select_Customer(BlankCheckValue(items(0).Customer_id, TypeS.Str).ToString,
+                                                        BlankCheckValue(items(0).Customer_name, TypeS.Str).ToString,
+                                                        BlankCheckValue(items(0).Customer_add1, TypeS.Str).ToString)
 
     End Sub
 

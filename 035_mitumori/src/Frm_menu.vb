@@ -54,12 +54,12 @@ Public Class Frm_menu
 
         If dSet.Tables(0).Rows.Count > 0 Then
             For Each dRow In dSet.Tables(0).Rows
-                ListCompany.Add(BlankCheckValue(dRow("company_cd"), TypeS.TypeString))
-                cbo_company.Items.Add(BlankCheckValue(dRow("company_name"), TypeS.TypeString))
+                ListCompany.Add(BlankCheckValue(dRow("company_cd"), TypeS.Str))
+                cbo_company.Items.Add(BlankCheckValue(dRow("company_name"), TypeS.Str))
                 ' On first load the first row becomes the active company, which is the lowest
                 ' narabi, then the lowest company_cd.
                 If i = 0 And IniFlg Then
-                    ClsGloval.gs_company = BlankCheckValue(dRow("company_cd"), TypeS.TypeString)
+                    ClsGloval.gs_company = BlankCheckValue(dRow("company_cd"), TypeS.Str)
                 End If
                 i += 1
             Next

@@ -57,10 +57,10 @@ Public Class Frm_menu2
         Dim idx As Integer = 0
         If ds.Tables(0).Rows.Count > 0 Then
             For Each dw As DataRow In ds.Tables(0).Rows
-                ListCompany.Add(CType(BlankCheckValue(dw("company_cd"), TypeS.TypeString), String))
-                cbo_company.Items.Add(BlankCheckValue(dw("company_name"), TypeS.TypeString))
+                ListCompany.Add(CType(BlankCheckValue(dw("company_cd"), TypeS.Str), String))
+                cbo_company.Items.Add(BlankCheckValue(dw("company_name"), TypeS.Str))
                 If idx = 0 And IniFlg = True Then
-                    ClsGloval.gs_company = CType(BlankCheckValue(dw("company_cd"), TypeS.TypeString), String)
+                    ClsGloval.gs_company = CType(BlankCheckValue(dw("company_cd"), TypeS.Str), String)
                 End If
                 idx = idx + 1
             Next dw

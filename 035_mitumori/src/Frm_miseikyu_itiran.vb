@@ -94,7 +94,7 @@ Public Class Frm_miseikyu_itiran
                     While dr.Read
 
                         model.AddRows(li_cnt, 1)
-                        model.SetValue(li_cnt, 0, cmn.cmnModule.BlankCheckValue(dr.Item("Customer_name"), cmn.cmnModule.TypeS.戻)) 'お客様
+                        model.SetValue(li_cnt, 0, cmn.cmnModule.BlankCheckValue(dr.Item("Customer_name"), cmn.cmnModule.TypeS.Str)) 'お客様
                         ' Subtotal rows have a NULL order number, which converts to an empty
                         ' string and so equals Nothing here. Only order rows get a button.
                         If dr.Item("jutyu_no").ToString <> Nothing Then
@@ -110,8 +110,8 @@ Public Class Frm_miseikyu_itiran
                         If dr.Item("seikyu_yotei_dt").ToString <> Nothing Then
                             model.SetValue(li_cnt, 2, dr.Item("seikyu_yotei_dt"))
                         End If
-                        model.SetValue(li_cnt, 3, cmn.cmnModule.BlankCheckValue(dr.Item("kenmei"), cmn.cmnModule.TypeS.戻)) '件名
-                        model.SetValue(li_cnt, 4, Convert.ToDecimal(cmn.cmnModule.BlankCheckValue(dr.Item("kingaku"), cmn.cmnModule.TypeS.金金))) '受注金額
+                        model.SetValue(li_cnt, 3, cmn.cmnModule.BlankCheckValue(dr.Item("kenmei"), cmn.cmnModule.TypeS.Str)) '件名
+                        model.SetValue(li_cnt, 4, Convert.ToDecimal(cmn.cmnModule.BlankCheckValue(dr.Item("kingaku"), cmn.cmnModule.TypeS.Num))) '受注金額
                         If dr.Item("jutyu_no").ToString <> Nothing Then
                             ' Hidden column 5 keeps the raw order number, which the button handler
                             ' reads back.
@@ -137,7 +137,7 @@ Public Class Frm_miseikyu_itiran
                             ' The next customer's group starts on the row after this subtotal.
                             li_group_st = li_cnt + 1
                             '合計の更新
-                            ldr_total_kinngaku = ldr_total_kinngaku + Convert.ToDecimal(cmn.cmnModule.BlankCheckValue(dr.Item("kingaku"), cmn.cmnModule.TypeS.金金))
+                            ldr_total_kinngaku = ldr_total_kinngaku + Convert.ToDecimal(cmn.cmnModule.BlankCheckValue(dr.Item("kingaku"), cmn.cmnModule.TypeS.Num))
                         End If
                         li_cnt = li_cnt + 1
                     End While

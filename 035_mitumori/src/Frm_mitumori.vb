@@ -215,7 +215,7 @@ Public Class Frm_mitumori : Implements If_plugin
 
         Dim reskakunin As DialogResult
         ' Only stored rows ask for confirmation. Unsaved rows are removed without a prompt.
-        If BlankCheckValue(fps_list.Cells(ll_row, 9).Value, TypeS.String).ToString = "" Then
+        If BlankCheckValue(fps_list.Cells(ll_row, 9).Value, TypeS.Str).ToString = "" Then
         Else
             reskakunin = MessageBox.Show("反転表示されている行を削除します。よろしいですか？", "削除の確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
             If reskakunin = Windows.Forms.DialogResult.No Then
@@ -501,7 +501,7 @@ Public Class Frm_mitumori : Implements If_plugin
                 ' the same header values.
                 If i = 0 Then
                     lbl_cust_cd.Text = dr.Item("Customer_id").ToString
-                    lbl_cust_name.Text = BlankCheckValue(dr.Item("Customer_name"), TypeS.String)
+                    lbl_cust_name.Text = BlankCheckValue(dr.Item("Customer_name"), TypeS.Str)
 
                     ' A copy keeps the dates of today that ue_new set.
                     If copyflg = False Then
@@ -513,9 +513,9 @@ Public Class Frm_mitumori : Implements If_plugin
                         dtp_yukoukigen.Value = Convert.ToDateTime(dr.Item("yukoukigen")).Date
                     End If
 
-                    txt_kenmei.Text = BlankCheckValue(dr.Item("kenmei"), TypeS.String)
-                    txt_nouki.Text = BlankCheckValue(dr.Item("nouki"), TypeS.String)
-                    txt_ukewatasi.Text = BlankCheckValue(dr.Item("ukewatasi"), TypeS.String)
+                    txt_kenmei.Text = BlankCheckValue(dr.Item("kenmei"), TypeS.Str)
+                    txt_nouki.Text = BlankCheckValue(dr.Item("nouki"), TypeS.Str)
+                    txt_ukewatasi.Text = BlankCheckValue(dr.Item("ukewatasi"), TypeS.Str)
                     ' ListSiharai runs parallel to the combo items. A stored code that no longer
                     ' exists falls back to the blank entry at index 0.
                     If ListSiharai.IndexOf(dr.Item("siharaijouken").ToString) < 0 Then
@@ -523,17 +523,17 @@ Public Class Frm_mitumori : Implements If_plugin
                     Else
                         cbo_siharaijouken.SelectedIndex = ListSiharai.IndexOf(dr.Item("siharaijouken").ToString)
                     End If
-                    If BlankCheckValue(dr.Item("create_jotai"), TypeS.String).ToString = "" Then
+                    If BlankCheckValue(dr.Item("create_jotai"), TypeS.Str).ToString = "" Then
                         cmb_status.SelectedIndex = 0
                     Else
                         ' create_jotai stores the index into cmb_status, so the order of its items
                         ' in the designer is part of the stored data.
-                        cmb_status.SelectedIndex = CInt(BlankCheckValue(dr.Item("create_jotai"), TypeS.String).ToString)
+                        cmb_status.SelectedIndex = CInt(BlankCheckValue(dr.Item("create_jotai"), TypeS.Str).ToString)
                     End If
 
-                    txt_biko1.Text = BlankCheckValue(dr.Item("biko1"), TypeS.String)
-                    txt_biko2.Text = BlankCheckValue(dr.Item("biko2"), TypeS.String)
-                    txt_biko3.Text = BlankCheckValue(dr.Item("biko3"), TypeS.String)
+                    txt_biko1.Text = BlankCheckValue(dr.Item("biko1"), TypeS.Str)
+                    txt_biko2.Text = BlankCheckValue(dr.Item("biko2"), TypeS.Str)
+                    txt_biko3.Text = BlankCheckValue(dr.Item("biko3"), TypeS.Str)
 
                     lbl_tax_kbn.Text = dr.Item("tax_kbn").ToString
                     lbl_taxkbn_name.Text = GetTaxKbnName(dr.Item("tax_kbn").ToString)
@@ -550,14 +550,14 @@ Public Class Frm_mitumori : Implements If_plugin
 
                 ' データセット
                 fps_list.AddRows(i, 1)
-                fps_list.Cells(i, 0).Value = BlankCheckValue(dr.Item("koumoku"), TypeS.String)
-                fps_list.Cells(i, 1).Value = BlankCheckValue(dr.Item("syohin_cd"), TypeS.String)
-                fps_list.Cells(i, 3).Value = BlankCheckValue(dr.Item("syohin_name"), TypeS.String)
-                fps_list.Cells(i, 5).Value = BlankCheckValue(dr.Item("suryo"), TypeS.Numeric)
-                fps_list.Cells(i, 6).Value = BlankCheckValue(dr.Item("tani"), TypeS.String)
-                fps_list.Cells(i, 7).Value = BlankCheckValue(dr.Item("tanka"), TypeS.Numeric)
+                fps_list.Cells(i, 0).Value = BlankCheckValue(dr.Item("koumoku"), TypeS.Str)
+                fps_list.Cells(i, 1).Value = BlankCheckValue(dr.Item("syohin_cd"), TypeS.Str)
+                fps_list.Cells(i, 3).Value = BlankCheckValue(dr.Item("syohin_name"), TypeS.Str)
+                fps_list.Cells(i, 5).Value = BlankCheckValue(dr.Item("suryo"), TypeS.Num)
+                fps_list.Cells(i, 6).Value = BlankCheckValue(dr.Item("tani"), TypeS.Str)
+                fps_list.Cells(i, 7).Value = BlankCheckValue(dr.Item("tanka"), TypeS.Num)
                 ' Line amounts are taken as stored and are not recomputed from quantity and price.
-                fps_list.Cells(i, 8).Value = BlankCheckValue(dr.Item("amount"), TypeS.Numeric)
+                fps_list.Cells(i, 8).Value = BlankCheckValue(dr.Item("amount"), TypeS.Num)
                 ' A copy leaves row_no empty and marks every row changed, so every row is inserted
                 ' under the new number.
                 If copyflg = False Then
@@ -566,7 +566,7 @@ Public Class Frm_mitumori : Implements If_plugin
                 Else
                     fps_list.Cells(i, 10).Value = 1
                 End If
-                fps_list.Cells(i, 11).Value = BlankCheckValue(dr.Item("syo_flg"), TypeS.String)
+                fps_list.Cells(i, 11).Value = BlankCheckValue(dr.Item("syo_flg"), TypeS.Str)
 
                 i = i + 1
             Next
@@ -640,7 +640,7 @@ Public Class Frm_mitumori : Implements If_plugin
             Dim nowtime As DateTime = DateTime.Now
 
             '登録
-            Dim tax_rate As Decimal = Convert.ToDecimal(BlankCheckValue(lbl_tax_rate.Text, TypeS.Numeric)) / 100 'lbl_tax_rate = 5 ⇒ tax_rate = 0.05
+            Dim tax_rate As Decimal = Convert.ToDecimal(BlankCheckValue(lbl_tax_rate.Text, TypeS.Num)) / 100 'lbl_tax_rate = 5 ⇒ tax_rate = 0.05
 
             If il_denno = 0 Then
 
@@ -793,7 +793,7 @@ Public Class Frm_mitumori : Implements If_plugin
             ' row only has sort_no rewritten. sort_no is renumbered from 1 in grid order on every
             ' save, so the arrow buttons only need to swap rows.
             For i = 0 To fps_list.RowCount - 4
-                If BlankCheckValue(fps_list.Cells(i, 9).Value, TypeS.String).ToString = "" Then
+                If BlankCheckValue(fps_list.Cells(i, 9).Value, TypeS.Str).ToString = "" Then
                     ' This INSERT has 15 placeholders, indexes 0 to 14, in the same order as the
                     ' column list.
                     ReDim ParamName(14)
@@ -813,21 +813,21 @@ Public Class Frm_mitumori : Implements If_plugin
                     ParamVal(4) = sort_no.ToString
                     sort_no = sort_no + 1
                     ParamName(5) = "koumoku"
-                    ParamVal(5) = BlankCheckValue(fps_list.Cells(i, 0).Value, TypeS.String)
+                    ParamVal(5) = BlankCheckValue(fps_list.Cells(i, 0).Value, TypeS.Str)
                     ParamName(6) = "syohin_cd"
-                    ParamVal(6) = BlankCheckValue(fps_list.Cells(i, 1).Value, TypeS.String)
+                    ParamVal(6) = BlankCheckValue(fps_list.Cells(i, 1).Value, TypeS.Str)
                     ParamName(7) = "syohin_name"
-                    ParamVal(7) = BlankCheckValue(fps_list.Cells(i, 3).Value, TypeS.String) 'イメージ商品名
+                    ParamVal(7) = BlankCheckValue(fps_list.Cells(i, 3).Value, TypeS.Str) 'イメージ商品名
                     ParamName(8) = "suryo"
-                    ParamVal(8) = BlankCheckValue(fps_list.Cells(i, 5).Value, TypeS.Numeric)
+                    ParamVal(8) = BlankCheckValue(fps_list.Cells(i, 5).Value, TypeS.Num)
                     ParamName(9) = "tanka"
-                    ParamVal(9) = BlankCheckValue(fps_list.Cells(i, 7).Value, TypeS.Numeric)
+                    ParamVal(9) = BlankCheckValue(fps_list.Cells(i, 7).Value, TypeS.Num)
                     ParamName(10) = "amount"
-                    ParamVal(10) = BlankCheckValue(fps_list.Cells(i, 8).Value, TypeS.Numeric)
+                    ParamVal(10) = BlankCheckValue(fps_list.Cells(i, 8).Value, TypeS.Num)
                     ParamName(11) = "tani"
-                    ParamVal(11) = BlankCheckValue(fps_list.Cells(i, 6).Value, TypeS.String)
+                    ParamVal(11) = BlankCheckValue(fps_list.Cells(i, 6).Value, TypeS.Str)
                     ParamName(12) = "syo_flg"
-                    ParamVal(12) = BlankCheckValue(fps_list.Cells(i, 11).Value, TypeS.String)
+                    ParamVal(12) = BlankCheckValue(fps_list.Cells(i, 11).Value, TypeS.Str)
                     ParamName(13) = "toroku_dt"
                     ParamVal(13) = nowtime.ToString("yyyy/MM/dd HH:mm:ss")
                     ParamName(14) = "koshin_dt"
@@ -846,21 +846,21 @@ Public Class Frm_mitumori : Implements If_plugin
                     ParamVal(0) = sort_no.ToString
                     sort_no = sort_no + 1
                     ParamName(1) = "koumoku"
-                    ParamVal(1) = BlankCheckValue(fps_list.Cells(i, 0).Value, TypeS.String)
+                    ParamVal(1) = BlankCheckValue(fps_list.Cells(i, 0).Value, TypeS.Str)
                     ParamName(2) = "syohin_cd"
-                    ParamVal(2) = BlankCheckValue(fps_list.Cells(i, 1).Value, TypeS.String)
+                    ParamVal(2) = BlankCheckValue(fps_list.Cells(i, 1).Value, TypeS.Str)
                     ParamName(3) = "syohin_name"
-                    ParamVal(3) = BlankCheckValue(fps_list.Cells(i, 3).Value, TypeS.String)
+                    ParamVal(3) = BlankCheckValue(fps_list.Cells(i, 3).Value, TypeS.Str)
                     ParamName(4) = "suryo"
-                    ParamVal(4) = BlankCheckValue(fps_list.Cells(i, 5).Value, TypeS.Numeric)
+                    ParamVal(4) = BlankCheckValue(fps_list.Cells(i, 5).Value, TypeS.Num)
                     ParamName(5) = "tanka"
-                    ParamVal(5) = BlankCheckValue(fps_list.Cells(i, 7).Value, TypeS.Numeric)
+                    ParamVal(5) = BlankCheckValue(fps_list.Cells(i, 7).Value, TypeS.Num)
                     ParamName(6) = "amount"
-                    ParamVal(6) = BlankCheckValue(fps_list.Cells(i, 8).Value, TypeS.Numeric)
+                    ParamVal(6) = BlankCheckValue(fps_list.Cells(i, 8).Value, TypeS.Num)
                     ParamName(7) = "tani"
-                    ParamVal(7) = BlankCheckValue(fps_list.Cells(i, 6).Value, TypeS.String)
+                    ParamVal(7) = BlankCheckValue(fps_list.Cells(i, 6).Value, TypeS.Str)
                     ParamName(8) = "syo_flg"
-                    ParamVal(8) = BlankCheckValue(fps_list.Cells(i, 11).Value, TypeS.String)
+                    ParamVal(8) = BlankCheckValue(fps_list.Cells(i, 11).Value, TypeS.Str)
                     ParamName(9) = "koshin_dt"
                     ParamVal(9) = nowtime.ToString("yyyy/MM/dd HH:mm:ss")
                     ParamName(10) = "company_cd"
@@ -1123,7 +1123,7 @@ Public Class Frm_mitumori : Implements If_plugin
                 Dim frm As New Frm_search_mitumori_meisai
                 frm.custcd = lbl_cust_cd.Text
                 frm.custname = lbl_cust_name.Text
-                frm.syoname = BlankCheckValue(fps_list.Cells(e.Row, 3).Value, TypeS.String).ToString
+                frm.syoname = BlankCheckValue(fps_list.Cells(e.Row, 3).Value, TypeS.Str).ToString
                 frm.ShowDialog()
                 If frm.DialogResult = Windows.Forms.DialogResult.OK Then
                     Dim i As Long = e.Row
@@ -1286,7 +1286,7 @@ Public Class Frm_mitumori : Implements If_plugin
                 Case 1 '商品コード
                     '値が変わっていたら
                     If Not Me.originalval = fps_list.Cells(sp.ActiveRowIndex, sp.ActiveColumnIndex).Value Then
-                        Dim lv_syohin_cd As String = BlankCheckValue(fps_list.Cells(sp.ActiveRowIndex, sp.ActiveColumnIndex).Value, TypeS.String)
+                        Dim lv_syohin_cd As String = BlankCheckValue(fps_list.Cells(sp.ActiveRowIndex, sp.ActiveColumnIndex).Value, TypeS.Str)
                         ' An empty code clears the product and sets the manual-entry flag to "1",
                         ' so the name can be typed.
                         If lv_syohin_cd = "" Then
@@ -1416,8 +1416,8 @@ Public Class Frm_mitumori : Implements If_plugin
 
         ' The amount is quantity times unit price, rounded by the quotation's rounding setting,
         ' e.g. 2.5 × 1,200 = 3,000.
-        suuryou = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(row, 5).Value, TypeS.Numeric))
-        tanka = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(row, 7).Value, TypeS.Numeric))
+        suuryou = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(row, 5).Value, TypeS.Num))
+        tanka = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(row, 7).Value, TypeS.Num))
         '端数処理
         '0:小数第一位 1:整数 2:十の位 3:百の位
         Dim amount As Decimal = f_calchasusyori(suuryou * tanka, 0, lbl_t_hasusyori.Text)
@@ -1434,7 +1434,7 @@ Public Class Frm_mitumori : Implements If_plugin
         Dim syokei As Decimal
 
         For li_count = 0 To fps_list.RowCount - 4
-            amount = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(li_count, 8).Value, TypeS.Numeric))
+            amount = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(li_count, 8).Value, TypeS.Num))
             syokei = syokei + amount
         Next
 
@@ -1456,8 +1456,8 @@ Public Class Frm_mitumori : Implements If_plugin
         Dim zeigaku As Decimal
         Dim gokei As Decimal
 
-        syokei = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(fps_list.RowCount - 3, 8).Value, TypeS.Numeric))
-        zeigaku = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(fps_list.RowCount - 2, 8).Value, TypeS.Numeric))
+        syokei = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(fps_list.RowCount - 3, 8).Value, TypeS.Num))
+        zeigaku = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(fps_list.RowCount - 2, 8).Value, TypeS.Num))
         ' The total is subtotal plus tax, e.g. 12,345 + 1,234 = 13,579.
         gokei = syokei + zeigaku
         fps_list.Cells(fps_list.RowCount - 1, 8).Value = gokei
@@ -1471,8 +1471,8 @@ Public Class Frm_mitumori : Implements If_plugin
         Dim tax As Decimal
         ' The label holds a percent, so 10 becomes 0.10. A subtotal of 12,345 then gives 1,234.5
         ' before rounding.
-        Dim tax_rate As Decimal = Convert.ToDecimal(BlankCheckValue(lbl_tax_rate.Text, TypeS.Numeric) / 100)
-        Dim syokei As Decimal = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(fps_list.RowCount - 3, 8).Value, TypeS.Numeric))
+        Dim tax_rate As Decimal = Convert.ToDecimal(BlankCheckValue(lbl_tax_rate.Text, TypeS.Num) / 100)
+        Dim syokei As Decimal = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(fps_list.RowCount - 3, 8).Value, TypeS.Num))
 
         ' "0" adds tax on top of the subtotal. "1" and "2" give no separate tax amount. Any other
         ' value also leaves the tax at 0.
@@ -1498,7 +1498,7 @@ Public Class Frm_mitumori : Implements If_plugin
 
         For i As Integer = 0 To fps_list.RowCount - 4
             Call wf_calc_amount(i)
-            syokei = syokei + Convert.ToDecimal(BlankCheckValue(fps_list.Cells(i, 8).Value, TypeS.Numeric))
+            syokei = syokei + Convert.ToDecimal(BlankCheckValue(fps_list.Cells(i, 8).Value, TypeS.Num))
         Next
         fps_list.Cells(fps_list.RowCount - 3, 8).Value = syokei
         Call wf_calc_tax()
@@ -1514,7 +1514,7 @@ Public Class Frm_mitumori : Implements If_plugin
         ' Unlike wf_calc_amount_all, this sums the amounts as they are, without recomputing each
         ' row.
         For i As Integer = 0 To fps_list.RowCount - 4
-            syokei = syokei + Convert.ToDecimal(BlankCheckValue(fps_list.Cells(i, 8).Value, TypeS.Numeric))
+            syokei = syokei + Convert.ToDecimal(BlankCheckValue(fps_list.Cells(i, 8).Value, TypeS.Num))
         Next
         fps_list.Cells(fps_list.RowCount - 3, 8).Value = syokei
         Call wf_calc_tax()
@@ -1601,8 +1601,8 @@ Public Class Frm_mitumori : Implements If_plugin
         Dim i As Integer = 0
         If ds.Tables(0).Rows.Count > 0 Then
             For Each dr As DataRow In ds.Tables(0).Rows
-                ListSiharai.Add(BlankCheckValue(dr.Item("nyukin_cd"), TypeS.String))
-                cbo_siharaijouken.Items.Add(BlankCheckValue(dr.Item("nyukin_name"), TypeS.String))
+                ListSiharai.Add(BlankCheckValue(dr.Item("nyukin_cd"), TypeS.Str))
+                cbo_siharaijouken.Items.Add(BlankCheckValue(dr.Item("nyukin_name"), TypeS.Str))
             Next
             cbo_siharaijouken.SelectedIndex = 0
         End If
@@ -1637,10 +1637,10 @@ Public Class Frm_mitumori : Implements If_plugin
                     ls_hasusyori = dr.Item("hasusyori_kbn").ToString
                 End If
 
-                ls_nouki = BlankCheckValue(dr.Item("nouki"), TypeS.String)
-                ls_ukewatasi = BlankCheckValue(dr.Item("ukewatasi"), TypeS.String)
+                ls_nouki = BlankCheckValue(dr.Item("nouki"), TypeS.Str)
+                ls_ukewatasi = BlankCheckValue(dr.Item("ukewatasi"), TypeS.Str)
                 ' The validity period is a count of days and must fit in Int16.
-                ldb_yukoukigen = Convert.ToInt16(BlankCheckValue(dr.Item("yukoukigen"), TypeS.Integer))
+                ldb_yukoukigen = Convert.ToInt16(BlankCheckValue(dr.Item("yukoukigen"), TypeS.Num))
             Next
         End If
     End Sub
@@ -1910,9 +1910,9 @@ Public Class Frm_mitumori : Implements If_plugin
 
     Private Sub AddcustomerIrai(ByVal cust As List(Of cls.StrCustomer))
         If cust.Count > 0 Then
-            Select_Customer(BlankCheckValue(cust(0).Customer_id, TypeS.String).ToString,
-                            BlankCheckValue(cust(0).Customer_name, TypeS.String).ToString,
-                            BlankCheckValue(cust(0).Customer_add1, TypeS.String).ToString)
+            Select_Customer(BlankCheckValue(cust(0).Customer_id, TypeS.Str).ToString,
+                            BlankCheckValue(cust(0).Customer_name, TypeS.Str).ToString,
+                            BlankCheckValue(cust(0).Customer_add1, TypeS.Str).ToString)
         End If
     End Sub
 

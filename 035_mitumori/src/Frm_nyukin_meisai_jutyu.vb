@@ -29,8 +29,8 @@ Public Class Frm_nyukin_meisai_jutyu
 
             ' Convert.ToInt64 on a Decimal rounds to the nearest whole number, with halves going
             ' to the even number, so fractional amounts do not throw.
-            Dim seikyu As Long = Convert.ToInt64(Convert.ToDecimal(BlankCheckValue(seikyu_obj, TypeS.TypeN)))
-            Dim nyukin As Long = Convert.ToInt64(Convert.ToDecimal(BlankCheckValue(nyukin_obj, TypeS.TypeN)))
+            Dim seikyu As Long = Convert.ToInt64(Convert.ToDecimal(BlankCheckValue(seikyu_obj, TypeS.Num)))
+            Dim nyukin As Long = Convert.ToInt64(Convert.ToDecimal(BlankCheckValue(nyukin_obj, TypeS.Num)))
 
             Dim anscal As Long = seikyu - nyukin
 
@@ -410,7 +410,7 @@ Public Class Frm_nyukin_meisai_jutyu
                     '入金日
                     Me.mr_list.SetValue(rec_cnt, "nyukin_dt", rec("nyukin_dt"))
                     '入金額
-                    Me.mr_list.SetValue(rec_cnt, "nyukin_amount", Convert.ToInt64(BlankCheckValue(rec("nyukin_amount"), TypeS.TypeN)))
+                    Me.mr_list.SetValue(rec_cnt, "nyukin_amount", Convert.ToInt64(BlankCheckValue(rec("nyukin_amount"), TypeS.Num)))
                     '備考
                     Me.mr_list.SetValue(rec_cnt, "biko", BlankCheckValue(rec("biko")))
 
@@ -449,7 +449,7 @@ Public Class Frm_nyukin_meisai_jutyu
                 nyukin_dt_ = Convert.ToDateTime(mr_list.GetValue(i, "nyukin_dt")).ToString("yyyy/MM/dd")
             End If
 
-            Dim nyukin_amount_ As Long = Convert.ToInt64(BlankCheckValue(mr_list.GetValue(i, "nyukin_amount"), TypeS.TypeN))
+            Dim nyukin_amount_ As Long = Convert.ToInt64(BlankCheckValue(mr_list.GetValue(i, "nyukin_amount"), TypeS.Num))
 
             Dim biko As String = BlankCheckValue(mr_list.GetValue(i, "biko"))
             ansno = BlankCheckValue(mr_list.GetValue(i, "row_no"))
@@ -543,7 +543,7 @@ Public Class Frm_nyukin_meisai_jutyu
             'ヘッダ部の金額を入力金額の合計と整合取らせる
 
             '入金額を上の行に取る
-            Dim nyukin_amount_ As Long = Convert.ToInt64(BlankCheckValue(mr_list.ColumnFooters.Item(0).Cells("nyukin_gokei").Value, TypeS.TypeN))
+            Dim nyukin_amount_ As Long = Convert.ToInt64(BlankCheckValue(mr_list.ColumnFooters.Item(0).Cells("nyukin_gokei").Value, TypeS.Num))
 
 
             Dim nyukin_kakutei_flg_ As String
@@ -633,7 +633,7 @@ Public Class Frm_nyukin_meisai_jutyu
                     asParam(5) = "@nyukin_dt"
                     asValue(5) = nyukin_dt_
                     asParam(6) = "@nyukin_amount"
-                    asValue(6) = Convert.ToInt64(BlankCheckValue(mr_list.GetValue(cnt, "nyukin_amount"), TypeS.TypeN)).ToString
+                    asValue(6) = Convert.ToInt64(BlankCheckValue(mr_list.GetValue(cnt, "nyukin_amount"), TypeS.Num)).ToString
                     asParam(7) = "@biko"
                     asValue(7) = BlankCheckValue(mr_list.GetValue(cnt, "biko"))
                     asParam(8) = "@toroku_dt"
@@ -659,7 +659,7 @@ Public Class Frm_nyukin_meisai_jutyu
                     asParam(1) = "@nyukin_dt"
                     asValue(1) = nyukin_dt_
                     asParam(2) = "@nyukin_amount"
-                    asValue(2) = Convert.ToInt64(BlankCheckValue(mr_list.GetValue(cnt, "nyukin_amount"), TypeS.TypeN)).ToString
+                    asValue(2) = Convert.ToInt64(BlankCheckValue(mr_list.GetValue(cnt, "nyukin_amount"), TypeS.Num)).ToString
                     asParam(3) = "@biko"
                     asValue(3) = BlankCheckValue(mr_list.GetValue(cnt, "biko"))
                     asParam(4) = "@koshin_dt"
@@ -871,7 +871,7 @@ Public Class Frm_nyukin_meisai_jutyu
 
                     Dim nyukin_gokei As Long = 0
                     '入金額ディテールの集計をしてヘッダもだす
-                    nyukin_gokei = Convert.ToInt64(BlankCheckValue(Me.mr_list.ColumnFooters.Item(0).Cells("nyukin_gokei").Value, TypeS.TypeN))
+                    nyukin_gokei = Convert.ToInt64(BlankCheckValue(Me.mr_list.ColumnFooters.Item(0).Cells("nyukin_gokei").Value, TypeS.Num))
 
 
                     Sql = "UPDATE t_jutyu_h SET nyukin_amount = " & nyukin_gokei.ToString & " "

@@ -54,13 +54,13 @@ Public Class Frm_search_jutyu_meisai
                 If fps_list.Cells(i, 0).Value = True Then   '選択行
 
 
-                    Syohin(0) = BlankCheckValue(fps_list.Cells(i, 2).Value, TypeS.isString).ToString '品名
-                    Syohin(1) = BlankCheckValue(fps_list.Cells(i, 3).Value, TypeS.isString).ToString '数量
-                    Syohin(2) = BlankCheckValue(fps_list.Cells(i, 4).Value, TypeS.isString).ToString '単位
-                    Syohin(3) = BlankCheckValue(fps_list.Cells(i, 5).Value, TypeS.isString).ToString '単価
-                    Syohin(4) = BlankCheckValue(fps_list.Cells(i, 6).Value, TypeS.isString).ToString '金額
-                    Syohin(5) = BlankCheckValue(fps_list.Cells(i, 11).Value, TypeS.isString).ToString '行
-                    Syohin(6) = BlankCheckValue(fps_list.Cells(i, 12).Value, TypeS.isString).ToString '並び順
+                    Syohin(0) = BlankCheckValue(fps_list.Cells(i, 2).Value, TypeS.Str).ToString '品名
+                    Syohin(1) = BlankCheckValue(fps_list.Cells(i, 3).Value, TypeS.Str).ToString '数量
+                    Syohin(2) = BlankCheckValue(fps_list.Cells(i, 4).Value, TypeS.Str).ToString '単位
+                    Syohin(3) = BlankCheckValue(fps_list.Cells(i, 5).Value, TypeS.Str).ToString '単価
+                    Syohin(4) = BlankCheckValue(fps_list.Cells(i, 6).Value, TypeS.Str).ToString '金額
+                    Syohin(5) = BlankCheckValue(fps_list.Cells(i, 11).Value, TypeS.Str).ToString '行
+                    Syohin(6) = BlankCheckValue(fps_list.Cells(i, 12).Value, TypeS.Str).ToString '並び順
 
                     ListSyohin.Add(Syohin)
 
@@ -167,13 +167,13 @@ Public Class Frm_search_jutyu_meisai
                         ds.AddRows(r, 1)
 
                         ds.SetValue(r, 1, dr("jutyu_dt"))
-                        ds.SetValue(r, 2, BlankCheckValue(dr("syohin_name"), TypeS.isString))
-                        ds.SetValue(r, 3, BlankCheckValue(dr("suryo"), TypeS.isString))
-                        ds.SetValue(r, 4, BlankCheckValue(dr("tani"), TypeS.isString))
-                        ds.SetValue(r, 5, BlankCheckValue(dr("tanka"), TypeS.isString))
+                        ds.SetValue(r, 2, BlankCheckValue(dr("syohin_name"), TypeS.Str))
+                        ds.SetValue(r, 3, BlankCheckValue(dr("suryo"), TypeS.Str))
+                        ds.SetValue(r, 4, BlankCheckValue(dr("tani"), TypeS.Str))
+                        ds.SetValue(r, 5, BlankCheckValue(dr("tanka"), TypeS.Str))
 
-                        ds.SetValue(r, 6, BlankCheckValue(dr("amount"), TypeS.isString))
-                        ds.SetValue(r, 7, BlankCheckValue(dr("Customer_name"), TypeS.isString))
+                        ds.SetValue(r, 6, BlankCheckValue(dr("amount"), TypeS.Str))
+                        ds.SetValue(r, 7, BlankCheckValue(dr("Customer_name"), TypeS.Str))
 
                         ds.SetValue(r, 8, dr("jutyu_no"))
                         ds.SetValue(r, 9, dr("jutyu_reg_dt"))

@@ -348,7 +348,7 @@ Public Class Frm_siborikomi_jutyu
         Dim i As Integer = 0
         If spc.Tables(0).Rows.Count > 0 Then
             For Each wr As DataRow In spc.Tables(0).Rows
-                ckxlb_cust_bunrui.Items.Add(BlankCheckValue(wr.Item("cust_bunrui"), cmnModule.TypeS.TypeString))
+                ckxlb_cust_bunrui.Items.Add(BlankCheckValue(wr.Item("cust_bunrui"), cmnModule.TypeS.Str))
             Next
         End If
 
@@ -371,8 +371,8 @@ Public Class Frm_siborikomi_jutyu
             For Each wr As DataRow In spc.Tables(0).Rows
                 ' ListSyohin holds codes and the list box holds names at the same index. Both must
                 ' always be added together.
-                ListSyohin.Add(CType(BlankCheckValue(wr.Item("syohin_cd"), cmnModule.TypeS.TypeString), String))
-                ckxlb_syohin.Items.Add(BlankCheckValue(wr.Item("syohin_name"), cmnModule.TypeS.TypeString))
+                ListSyohin.Add(CType(BlankCheckValue(wr.Item("syohin_cd"), cmnModule.TypeS.Str), String))
+                ckxlb_syohin.Items.Add(BlankCheckValue(wr.Item("syohin_name"), cmnModule.TypeS.Str))
             Next
         End If
     End Sub
@@ -392,8 +392,8 @@ Public Class Frm_siborikomi_jutyu
         Dim i As Integer = 0
         If spc.Tables(0).Rows.Count > 0 Then
             For Each wr As DataRow In spc.Tables(0).Rows
-                ListSyoBunrui.Add(CType(BlankCheckValue(wr.Item("hinsyu_cd"), cmnModule.TypeS.TypeString), String))
-                ckxlb_syo_bunrui.Items.Add(BlankCheckValue(wr.Item("hinsyu_name"), cmnModule.TypeS.TypeString))
+                ListSyoBunrui.Add(CType(BlankCheckValue(wr.Item("hinsyu_cd"), cmnModule.TypeS.Str), String))
+                ckxlb_syo_bunrui.Items.Add(BlankCheckValue(wr.Item("hinsyu_name"), cmnModule.TypeS.Str))
             Next
         End If
 
@@ -520,8 +520,8 @@ Public Class Frm_siborikomi_jutyu
         Dim i As Integer = 0
         If spc.Tables(0).Rows.Count > 0 Then
             For Each wr As DataRow In spc.Tables(0).Rows
-                ListPriority.Add(CType(BlankCheckValue(wr.Item("priority_cd"), cmnModule.TypeS.TypeString), String))
-                ckxlb_priority.Items.Add(BlankCheckValue(wr.Item("priority_name"), cmnModule.TypeS.TypeString))
+                ListPriority.Add(CType(BlankCheckValue(wr.Item("priority_cd"), cmnModule.TypeS.Str), String))
+                ckxlb_priority.Items.Add(BlankCheckValue(wr.Item("priority_name"), cmnModule.TypeS.Str))
             Next
         End If
 

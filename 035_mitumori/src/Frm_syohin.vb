@@ -165,7 +165,7 @@ Public Class Frm_syohin
         Dim i As Integer = 0
         While i < fps_list.RowCount
             If IsNothing(fps_list.Cells(i, 0).Value) = False Then
-                code = BlankCheckValue(fps_list.Cells(i, 0).Value, TypeS.gs_string).ToString
+                code = BlankCheckValue(fps_list.Cells(i, 0).Value, TypeS.Str).ToString
             Else
                 code = Nothing
             End If
@@ -299,20 +299,20 @@ Public Class Frm_syohin
                     Dim sheet_view As Model.DefaultSheetDataModel = CType(Me.fp_list.ActiveSheet.Models.Data, Model.DefaultSheetDataModel)
                     While dr.Read()
                         sheet_view.AddRows(i, 1)
-                        sheet_view.SetValue(i, 0, BlankCheckValue(dr("syohin_cd"), TypeS.gs_string))
-                        If BlankCheckValue(dr("syohin_name"), TypeS.gs_string) <> "" Then
-                            sheet_view.SetValue(i, 1, BlankCheckValue(dr("syohin_name"), TypeS.gs_string))
+                        sheet_view.SetValue(i, 0, BlankCheckValue(dr("syohin_cd"), TypeS.Str))
+                        If BlankCheckValue(dr("syohin_name"), TypeS.Str) <> "" Then
+                            sheet_view.SetValue(i, 1, BlankCheckValue(dr("syohin_name"), TypeS.Str))
                         End If
                         If dr("hinsyu_cd").ToString <> Nothing Then
                             sheet_view.SetValue(i, 2, dr("hinsyu_cd"))
                         End If
-                        sheet_view.SetValue(i, 3, BlankCheckValue(dr("tanka"), TypeS.gs_long))
-                        sheet_view.SetValue(i, 4, BlankCheckValue(dr("juryo"), TypeS.gs_long))
-                        If BlankCheckValue(dr("syohin_kana"), TypeS.gs_string) <> "" Then
-                            sheet_view.SetValue(i, 5, BlankCheckValue(dr("syohin_kana"), TypeS.gs_string))
+                        sheet_view.SetValue(i, 3, BlankCheckValue(dr("tanka"), TypeS.Num))
+                        sheet_view.SetValue(i, 4, BlankCheckValue(dr("juryo"), TypeS.Num))
+                        If BlankCheckValue(dr("syohin_kana"), TypeS.Str) <> "" Then
+                            sheet_view.SetValue(i, 5, BlankCheckValue(dr("syohin_kana"), TypeS.Str))
                         End If
-                        If BlankCheckValue(dr("serchcd"), TypeS.gs_string) <> "" Then
-                            sheet_view.SetValue(i, 6, BlankCheckValue(dr("serchcd"), TypeS.gs_string))
+                        If BlankCheckValue(dr("serchcd"), TypeS.Str) <> "" Then
+                            sheet_view.SetValue(i, 6, BlankCheckValue(dr("serchcd"), TypeS.Str))
                         End If
                         If dr("print_flg").ToString = "1" Then
                             sheet_view.SetValue(i, 7, True)
@@ -341,16 +341,16 @@ Public Class Frm_syohin
                         If dr("soryo_group").ToString <> Nothing Then
                             sheet_view.SetValue(i, 12, dr("soryo_group").ToString)
                         End If
-                        sheet_view.SetValue(i, 13, BlankCheckValue(dr("syohin_cd"), TypeS.gs_string))
+                        sheet_view.SetValue(i, 13, BlankCheckValue(dr("syohin_cd"), TypeS.Str))
                         sheet_view.SetValue(i, 14, 0)
-                        If BlankCheckValue(dr("hinsyu_name"), TypeS.gs_string) <> "" Then
-                            sheet_view.SetValue(i, 15, BlankCheckValue(dr("hinsyu_name"), TypeS.gs_string))
+                        If BlankCheckValue(dr("hinsyu_name"), TypeS.Str) <> "" Then
+                            sheet_view.SetValue(i, 15, BlankCheckValue(dr("hinsyu_name"), TypeS.Str))
                         End If
-                        If BlankCheckValue(dr("company_name"), TypeS.gs_string) <> "" Then
-                            sheet_view.SetValue(i, 16, BlankCheckValue(dr("company_name"), TypeS.gs_string))
+                        If BlankCheckValue(dr("company_name"), TypeS.Str) <> "" Then
+                            sheet_view.SetValue(i, 16, BlankCheckValue(dr("company_name"), TypeS.Str))
                         End If
-                        If BlankCheckValue(dr("tani"), TypeS.gs_string) <> "" Then
-                            sheet_view.SetValue(i, 17, BlankCheckValue(dr("tani"), TypeS.gs_string))
+                        If BlankCheckValue(dr("tani"), TypeS.Str) <> "" Then
+                            sheet_view.SetValue(i, 17, BlankCheckValue(dr("tani"), TypeS.Str))
                         End If
                         ' The product code is the table key together with the company, so it can
                         ' be typed only on rows not yet stored.
@@ -403,26 +403,26 @@ Public Class Frm_syohin
             Else
                 code1 = Nothing
             End If
-            code2 = BlankCheckValue(fps_list.Cells(i, 0).Value, TypeS.gs_string).ToString    '商品コード
-            strCode1 = BlankCheckValue(fps_list.Cells(i, 1).Value, TypeS.gs_string).ToString '商品名
+            code2 = BlankCheckValue(fps_list.Cells(i, 0).Value, TypeS.Str).ToString    '商品コード
+            strCode1 = BlankCheckValue(fps_list.Cells(i, 1).Value, TypeS.Str).ToString '商品名
             If fps_list.Cells(i, 2).Value <> Nothing Then
-                strCode2 = BlankCheckValue(fps_list.Cells(i, 2).Value, TypeS.gs_string).ToString '商品分類
+                strCode2 = BlankCheckValue(fps_list.Cells(i, 2).Value, TypeS.Str).ToString '商品分類
             Else
                 strCode2 = Nothing
             End If
             Try
-                intTanka = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(i, 3).Value, TypeS.gs_long))  '単価
+                intTanka = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(i, 3).Value, TypeS.Num))  '単価
             Catch ex As Exception
                 intTanka = 0
             End Try
             Try
-                dblJuryo = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(i, 4).Value, TypeS.gs_long))  '重量
+                dblJuryo = Convert.ToDecimal(BlankCheckValue(fps_list.Cells(i, 4).Value, TypeS.Num))  '重量
             Catch ex As Exception
                 dblJuryo = 0
             End Try
 
-            strCode3 = BlankCheckValue(fps_list.Cells(i, 5).Value, TypeS.gs_string).ToString    'フリガナ
-            strCode6 = BlankCheckValue(fps_list.Cells(i, 6).Value, TypeS.gs_string).ToString    '検索コード
+            strCode3 = BlankCheckValue(fps_list.Cells(i, 5).Value, TypeS.Str).ToString    'フリガナ
+            strCode6 = BlankCheckValue(fps_list.Cells(i, 6).Value, TypeS.Str).ToString    '検索コード
             Try
                 ' Convert.ToBoolean returns False for an empty cell. Flags are stored as "1" or
                 ' "0", the same strings ue_query tests when loading.
@@ -469,11 +469,11 @@ Public Class Frm_syohin
             End Try
 
             If fps_list.Cells(i, 12).Value <> Nothing Then
-                strCode12 = BlankCheckValue(fps_list.Cells(i, 12).Value, TypeS.gs_string).ToString   '送料グループ
+                strCode12 = BlankCheckValue(fps_list.Cells(i, 12).Value, TypeS.Str).ToString   '送料グループ
             Else
                 strCode12 = Nothing
             End If
-            Dim tani As String = BlankCheckValue(fps_list.Cells(i, 17).Value, TypeS.gs_string).ToString   '単位
+            Dim tani As String = BlankCheckValue(fps_list.Cells(i, 17).Value, TypeS.Str).ToString   '単位
             Dim kmk(15) As String
             Dim val(15) As String
             For j As Integer = 0 To kmk.GetUpperBound(0)
@@ -605,16 +605,16 @@ Public Class Frm_syohin
         End If
         For row As Integer = 0 To fps_list.RowCount - 1
             If list = "BarcodeSyohin" AndAlso Convert.ToBoolean(fps_list.Cells(row, 7).Value) = False Then Continue For
-            If BlankCheckValue(fps_list.Cells(row, 0).Value, TypeS.gs_string) = "" Then Continue For
+            If BlankCheckValue(fps_list.Cells(row, 0).Value, TypeS.Str) = "" Then Continue For
             Dim dr As DataRow = dt.NewRow
             dr("syohin_cd") = fps_list.Cells(row, 0).Value
-            dr("syohin_name") = BlankCheckValue(fps_list.Cells(row, 1).Value, TypeS.gs_string)
-            dr("syohin_tanka") = BlankCheckValue(fps_list.Cells(row, 3).Value, TypeS.gs_long)
+            dr("syohin_name") = BlankCheckValue(fps_list.Cells(row, 1).Value, TypeS.Str)
+            dr("syohin_tanka") = BlankCheckValue(fps_list.Cells(row, 3).Value, TypeS.Num)
             If list = "ListSyohin" Then
-                dr("syohin_kana") = BlankCheckValue(fps_list.Cells(row, 5).Value, TypeS.gs_string)
-                dr("hinsyu_name") = BlankCheckValue(fps_list.Cells(row, 15).Value, TypeS.gs_string)
-                dr("tani") = BlankCheckValue(fps_list.Cells(row, 17).Value, TypeS.gs_string)
-                dr("company_name") = BlankCheckValue(fps_list.Cells(row, 16).Value, TypeS.gs_string)
+                dr("syohin_kana") = BlankCheckValue(fps_list.Cells(row, 5).Value, TypeS.Str)
+                dr("hinsyu_name") = BlankCheckValue(fps_list.Cells(row, 15).Value, TypeS.Str)
+                dr("tani") = BlankCheckValue(fps_list.Cells(row, 17).Value, TypeS.Str)
+                dr("company_name") = BlankCheckValue(fps_list.Cells(row, 16).Value, TypeS.Str)
             End If
             dt.Rows.Add(dr)
         Next
@@ -922,9 +922,9 @@ Public Class Frm_syohin
         i = 0
         If dssearch.Tables(0).Rows.Count > 0 Then 'データあり
             For Each dssearchRow As DataRow In dssearch.Tables(0).Rows()
-                ListBunCd.Add(BlankCheckValue(dssearchRow("hinsyu_cd"), TypeS.gs_string).ToString)      'コード
-                ListBunName.Add(BlankCheckValue(dssearchRow("hinsyu_name"), TypeS.gs_string).ToString)      '名称
-                cbo_con.Items.Add(BlankCheckValue(dssearchRow("hinsyu_name"), TypeS.gs_string).ToString)
+                ListBunCd.Add(BlankCheckValue(dssearchRow("hinsyu_cd"), TypeS.Str).ToString)      'コード
+                ListBunName.Add(BlankCheckValue(dssearchRow("hinsyu_name"), TypeS.Str).ToString)      '名称
+                cbo_con.Items.Add(BlankCheckValue(dssearchRow("hinsyu_name"), TypeS.Str).ToString)
             Next
         End If
         cbo_con.SelectedIndex = 0

@@ -412,7 +412,7 @@ Public Class Frm_picasa_album
 
             Case 1
 
-                selectkey = BlankCheckValue(Me.fps_list.Cells(e.Row, 4).Value, TypeS.string_t)
+                selectkey = BlankCheckValue(Me.fps_list.Cells(e.Row, 4).Value, TypeS.Str)
                 Dim delrow As DataRow()
                 delrow = Me.ds_photo.Tables(0).Select("rowno = '" & selectkey & "'")
                 ' Modflg 3 marks the link row as removed rather than deleting it. InitializeList
@@ -440,8 +440,8 @@ Public Class Frm_picasa_album
                 End If
 
 
-                If BlankCheckValue(Me.fps_list.Cells(e.Row, 4).Value, TypeS.string_t) <> "" Then
-                    searchkey = BlankCheckValue(Me.fps_list.Cells(e.Row, 4).Value, TypeS.string_t)
+                If BlankCheckValue(Me.fps_list.Cells(e.Row, 4).Value, TypeS.Str) <> "" Then
+                    searchkey = BlankCheckValue(Me.fps_list.Cells(e.Row, 4).Value, TypeS.Str)
 
                     Dim searchrow As DataRow()
                     searchrow = Me.ds_photo.Tables(0).Select("rowno = '" & searchkey & "'")

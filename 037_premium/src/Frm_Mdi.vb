@@ -2029,7 +2029,7 @@ Public Class Frm_Mdi
                 , MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
 
                     ' メール自動取り込みの開始
-                    Dim ClsAuto As New mailimport.Cls_Thread(GlovalValiable.ClsGloval, BlankCheckValue(dtROW("autoimport_time"), cmn.cmnModule.TypeS.TypeInt))
+                    Dim ClsAuto As New mailimport.Cls_Thread(GlovalValiable.ClsGloval, BlankCheckValue(dtROW("autoimport_time"), cmn.cmnModule.TypeS.Num))
 
                     ClsAuto.ImportStart()
                     c_AutoImport.Add(ClsAuto)

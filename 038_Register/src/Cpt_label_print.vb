@@ -196,8 +196,8 @@ Public Class Cpt_label_print
                 ' zero-padded to 5: code "123" at 980 gives "A123+++++++00980A". Padding never
                 ' truncates, so longer values make a longer barcode.
                 bc.Value = "A" & _
-                            cmn.BlankCheckValue(dr.Item("syohin_cd"), cmn.TypeS.SHO).ToString.PadRight(10, "+"c) & _
-                            cmn.BlankCheckValue(dr.Item("syohin_tanka"), cmn.TypeS.NUM).ToString.PadLeft(5, "0"c) & _
+                            cmn.BlankCheckValue(dr.Item("syohin_cd"), cmn.TypeS.Str).ToString.PadRight(10, "+"c) & _
+                            cmn.BlankCheckValue(dr.Item("syohin_tanka"), cmn.TypeS.Num).ToString.PadLeft(5, "0"c) & _
                             "A"
 
                 Dim bim As Image = bc.CreateMetafile()
@@ -206,7 +206,7 @@ Public Class Cpt_label_print
                 list.list.Graphics.DrawImage(bim, (ll_start_col_x + st_marginl + 0.5F) * 10, (ll_start_col_y + 0.2F + syoumei_font + st_margint) * 10, 70, btop)
 
                 ' A price of 1234 prints as "単価 \1,234".
-                list.stringRC_AUTO("単価 \" & Convert.ToInt64(cmn.BlankCheckValue(dr.Item("syohin_tanka"), cmn.TypeS.NUM)).ToString("#,##0"), ll_start_col_x + YOBI_LEFT, ll_start_col_y + 0.2 + syoumei_font + syoumei_top, 36, COL_WIDTH - 0.5, tanka_font)
+                list.stringRC_AUTO("単価 \" & Convert.ToInt64(cmn.BlankCheckValue(dr.Item("syohin_tanka"), cmn.TypeS.Num)).ToString("#,##0"), ll_start_col_x + YOBI_LEFT, ll_start_col_y + 0.2 + syoumei_font + syoumei_top, 36, COL_WIDTH - 0.5, tanka_font)
 
             Else
                 Exit For

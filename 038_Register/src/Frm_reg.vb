@@ -378,7 +378,7 @@ Public Class Frm_reg
 
 
             For i As Integer = 0 To lintLineSU
-                Reg_Header.REG_DETAIL(i).SYOCD = (BlankCheckValue(fps_list.Cells(i, 0).Value, TypeS.TypeString)).ToString.Replace("+", "")
+                Reg_Header.REG_DETAIL(i).SYOCD = (BlankCheckValue(fps_list.Cells(i, 0).Value, TypeS.Str)).ToString.Replace("+", "")
 
                 Reg_Header.REG_DETAIL(i).SYONAME = fps_list.Cells(i, 1).Value
                 Reg_Header.REG_DETAIL(i).SU = Convert.ToInt64(fps_list.Cells(i, 2).Value.ToString.Replace(",", ""))

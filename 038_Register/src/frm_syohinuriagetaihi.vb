@@ -123,7 +123,7 @@ Public Class frm_syohinuriagetaihi
             Me.FpSpread1_Sheet1.Cells(rowcnt, 4).Value = row("tounensu")
             ' With no quantity the average price is set to 0, which DisplayZero = False shows as
             ' blank.
-            If cmn.cmnModule.BlankCheckValue(row("tounensu"), cmn.cmnModule.TypeS.cDcml) <> 0 Then
+            If cmn.cmnModule.BlankCheckValue(row("tounensu"), cmn.cmnModule.TypeS.Num) <> 0 Then
                 Me.FpSpread1_Sheet1.Cells(rowcnt, 5).Value = cmn.calcCommon.f_calchasusyori(CDec(row("tounenkin") / row("tounensu")), 1, "1")
             Else
                 Me.FpSpread1_Sheet1.Cells(rowcnt, 5).Value = 0
@@ -137,7 +137,7 @@ Public Class frm_syohinuriagetaihi
             Catch ex As Exception
             End Try
             Me.FpSpread1_Sheet1.Cells(rowcnt, 9).Value = row("zennensu")
-            If cmn.cmnModule.BlankCheckValue(row("zennensu"), cmn.cmnModule.TypeS.cDcml) <> 0 Then
+            If cmn.cmnModule.BlankCheckValue(row("zennensu"), cmn.cmnModule.TypeS.Num) <> 0 Then
                 Me.FpSpread1_Sheet1.Cells(rowcnt, 10).Value = cmn.calcCommon.f_calchasusyori(CDec(row("zennenkin") / row("zennensu")), 1, "1")
             Else
                 Me.FpSpread1_Sheet1.Cells(rowcnt, 10).Value = 0

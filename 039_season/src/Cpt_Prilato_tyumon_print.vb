@@ -206,13 +206,13 @@ Public Class Cpt_Prilato_tyumon_print
             ' zeniraiid is a class field that ue_query never clears, so it can still hold the last
             ' requester of an earlier job.
             If key <> 0 And
-                BlankCheckValue(drs("irai_id"), TypeS.TypeString).ToString <> zeniraiid Then
+                BlankCheckValue(drs("irai_id"), TypeS.Str).ToString <> zeniraiid Then
                 '新しい依頼主が発生したら新しいデータから表示のため抜ける
                 'また、１ページ目の場合は繰り返す
                 '■１チラシ終了
 
                 'データセットの依頼主を控える(比較用)
-                zeniraiid = BlankCheckValue(drs("irai_id"), TypeS.TypeString).ToString
+                zeniraiid = BlankCheckValue(drs("irai_id"), TypeS.Str).ToString
                 '新チラシのため依頼主情報を表示する
                 isFirst = True
 
@@ -226,36 +226,36 @@ Public Class Cpt_Prilato_tyumon_print
 
             Else
                 'データセットの依頼主を控える(比較用)
-                zeniraiid = BlankCheckValue(drs("irai_id"), TypeS.TypeString).ToString
+                zeniraiid = BlankCheckValue(drs("irai_id"), TypeS.Str).ToString
             End If
 
 
             ls_moji = ""
-            zeniraiid = BlankCheckValue(drs("irai_id"), TypeS.TypeString).ToString
+            zeniraiid = BlankCheckValue(drs("irai_id"), TypeS.Str).ToString
 
 
             '初回のみ印字
             If isFirst = True Then
                 ' Splits the postal code after its third character, e.g. "1234567" becomes
                 ' "123-4567". A blank code prints as "-".
-                ls_moji = Mid(BlankCheckValue(drs("irai_zip"), TypeS.TypeString), 1, 3) & "-" & Mid(BlankCheckValue(drs("irai_zip"), TypeS.TypeString), 4)
+                ls_moji = Mid(BlankCheckValue(drs("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(drs("irai_zip"), TypeS.Str), 4)
                 PF.stringLT(ls_moji, CurrentX + 2, CurrentY + 1.4, 10, 8, 0.4)
 
                 PF.stringLT(zeniraiid, CurrentX + 6, CurrentY + 1.4, 10, 8, 0.5)
 
-                ls_moji = BlankCheckValue(drs("irai_add1"), TypeS.TypeString).ToString & BlankCheckValue(drs("irai_add2"), TypeS.TypeString).ToString
+                ls_moji = BlankCheckValue(drs("irai_add1"), TypeS.Str).ToString & BlankCheckValue(drs("irai_add2"), TypeS.Str).ToString
                 PF.stringLT(ls_moji, CurrentX + 1.2, CurrentY + 1.8, 12, 6.7, 0.5)
 
-                ls_moji = BlankCheckValue(drs("irai_add3"), TypeS.TypeString).ToString
+                ls_moji = BlankCheckValue(drs("irai_add3"), TypeS.Str).ToString
                 PF.stringLT(ls_moji, CurrentX + 1.2, CurrentY + 2.3, 12, 6.7, 0.5)
 
-                ls_moji = BlankCheckValue(drs("irai_company"), TypeS.TypeString).ToString
+                ls_moji = BlankCheckValue(drs("irai_company"), TypeS.Str).ToString
                 PF.stringLT(ls_moji, CurrentX + 1.2, CurrentY + 2.8, 12, 6.7, 0.5)
 
-                ls_moji = BlankCheckValue(drs("irai_name"), TypeS.TypeString).ToString
+                ls_moji = BlankCheckValue(drs("irai_name"), TypeS.Str).ToString
                 PF.stringLT(ls_moji, CurrentX + 2, CurrentY + 4, 16, 5, 0.6)
 
-                ls_moji = BlankCheckValue(drs("irai_tel"), TypeS.TypeString).ToString
+                ls_moji = BlankCheckValue(drs("irai_tel"), TypeS.Str).ToString
                 PF.stringLT(ls_moji, CurrentX + 4.4, CurrentY + 5.5, 16, 3.3, 0.6)
 
                 isFirst = False
@@ -267,39 +267,39 @@ Public Class Cpt_Prilato_tyumon_print
 
             '品名数取得
             Dim cnt_syohinmei As Integer = 0
-            If BlankCheckValue(drs("syohin_name1"), TypeS.TypeString) <> "" Then
+            If BlankCheckValue(drs("syohin_name1"), TypeS.Str) <> "" Then
                 cnt_syohinmei += 1
             End If
-            If BlankCheckValue(drs("syohin_name2"), TypeS.TypeString) <> "" Then
+            If BlankCheckValue(drs("syohin_name2"), TypeS.Str) <> "" Then
                 cnt_syohinmei += 1
             End If
-            If BlankCheckValue(drs("syohin_name3"), TypeS.TypeString) <> "" Then
+            If BlankCheckValue(drs("syohin_name3"), TypeS.Str) <> "" Then
                 cnt_syohinmei += 1
             End If
 
             'A6サイズ、左の注文部分(外枠)と同じ幅を設定
             '現在はA4キャプチャの値を使用しています
 
-            ls_moji = Mid(BlankCheckValue(drs("todoke_zip"), TypeS.TypeString), 1, 3) & "-" & Mid(BlankCheckValue(drs("todoke_zip"), TypeS.TypeString), 4)
+            ls_moji = Mid(BlankCheckValue(drs("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(drs("todoke_zip"), TypeS.Str), 4)
             ' rowDiffY places each recipient block. It starts at 6.5 and grows by 5.3 per row:
             ' 6.5, 11.8, 17.1, 22.4 for the four blocks.
             PF.stringLT(ls_moji, CurrentX + 2.7, CurrentY + rowDiffY, 10, 8, 0.4)
 
-            ls_moji = BlankCheckValue(drs("todoke_id"), TypeS.TypeString).ToString
+            ls_moji = BlankCheckValue(drs("todoke_id"), TypeS.Str).ToString
             PF.stringLT(ls_moji, CurrentX + 6, CurrentY + rowDiffY, 10, 2, 0.4)
 
-            ls_moji = BlankCheckValue(drs("todoke_add1"), TypeS.TypeString).ToString & BlankCheckValue(drs("todoke_add2"), TypeS.TypeString).ToString
+            ls_moji = BlankCheckValue(drs("todoke_add1"), TypeS.Str).ToString & BlankCheckValue(drs("todoke_add2"), TypeS.Str).ToString
             PF.stringLT(ls_moji, CurrentX + 1.2, CurrentY + rowDiffY + 0.4, 12, 8, 0.5)
 
-            ls_moji = BlankCheckValue(drs("todoke_add3"), TypeS.TypeString).ToString
+            ls_moji = BlankCheckValue(drs("todoke_add3"), TypeS.Str).ToString
             PF.stringLT(ls_moji, CurrentX + 1.2, CurrentY + rowDiffY + 0.9, 12, 8, 0.5)
 
-            ls_moji = BlankCheckValue(drs("todoke_company"), TypeS.TypeString).ToString
+            ls_moji = BlankCheckValue(drs("todoke_company"), TypeS.Str).ToString
             PF.stringLT(ls_moji, CurrentX + 1.2, CurrentY + rowDiffY + 1.3, 12, 8, 0.5)
 
-            ls_moji = BlankCheckValue(drs("todoke_name"), TypeS.TypeString).ToString
+            ls_moji = BlankCheckValue(drs("todoke_name"), TypeS.Str).ToString
             ' Unknown or blank honorific codes fall back to 様, the same as "001".
-            Select Case BlankCheckValue(drs("todoke_keisyo"), TypeS.TypeString)
+            Select Case BlankCheckValue(drs("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     ls_moji = ls_moji & " 様"
                 Case "002"
@@ -311,18 +311,18 @@ Public Class Cpt_Prilato_tyumon_print
             End Select
             PF.stringLT(ls_moji, CurrentX + 2, CurrentY + rowDiffY + 2.5, 16, 5.5, 0.6)
 
-            ls_moji = BlankCheckValue(drs("todoke_tel"), TypeS.TypeString).ToString
+            ls_moji = BlankCheckValue(drs("todoke_tel"), TypeS.Str).ToString
             PF.stringLT(ls_moji, CurrentX + 2, CurrentY + rowDiffY + 3.3, 16, 8, 0.6)
 
-            ls_moji = BlankCheckValue(drs("syohin_name1"), TypeS.TypeString).ToString
+            ls_moji = BlankCheckValue(drs("syohin_name1"), TypeS.Str).ToString
             ' Item 2 and item 3 are added on new lines only when their names are non-empty. The
             ' quantity and amount columns use the same name checks so their lines stay aligned
             ' with the names.
-            If BlankCheckValue(drs("syohin_name2"), TypeS.TypeString).ToString <> "" Then
-                ls_moji = ls_moji & vbCrLf & BlankCheckValue(drs("syohin_name2"), TypeS.TypeString).ToString
+            If BlankCheckValue(drs("syohin_name2"), TypeS.Str).ToString <> "" Then
+                ls_moji = ls_moji & vbCrLf & BlankCheckValue(drs("syohin_name2"), TypeS.Str).ToString
             End If
-            If BlankCheckValue(drs("syohin_name3"), TypeS.TypeString).ToString <> "" Then
-                ls_moji = ls_moji & vbCrLf & BlankCheckValue(drs("syohin_name3"), TypeS.TypeString).ToString
+            If BlankCheckValue(drs("syohin_name3"), TypeS.Str).ToString <> "" Then
+                ls_moji = ls_moji & vbCrLf & BlankCheckValue(drs("syohin_name3"), TypeS.Str).ToString
             End If
             'フォントサイズ小さめを設定していた（あるていど品名があると枠からはみ出してしまう）
             'A6サイズの枠幅にあわせて調準数
@@ -334,12 +334,12 @@ Public Class Cpt_Prilato_tyumon_print
                 ' Only the first quantity is formatted, e.g. 1234 becomes "1,234". Quantities 2
                 ' and 3 print as stored. If any conversion throws, the Catch skips drawing the
                 ' whole column for this recipient.
-                ls_moji = Convert.ToInt64(BlankCheckValue(drs("syohin_su"), TypeS.TypeNumeric)).ToString("#,##0")
-                If BlankCheckValue(drs("syohin_name2"), TypeS.TypeString).ToString <> "" Then
-                    ls_moji = ls_moji & vbCrLf & BlankCheckValue(drs("syohin_su2"), TypeS.TypeString).ToString
+                ls_moji = Convert.ToInt64(BlankCheckValue(drs("syohin_su"), TypeS.Num)).ToString("#,##0")
+                If BlankCheckValue(drs("syohin_name2"), TypeS.Str).ToString <> "" Then
+                    ls_moji = ls_moji & vbCrLf & BlankCheckValue(drs("syohin_su2"), TypeS.Str).ToString
                 End If
-                If BlankCheckValue(drs("syohin_name3"), TypeS.TypeString).ToString <> "" Then
-                    ls_moji = ls_moji & vbCrLf & BlankCheckValue(drs("syohin_su3"), TypeS.TypeString).ToString
+                If BlankCheckValue(drs("syohin_name3"), TypeS.Str).ToString <> "" Then
+                    ls_moji = ls_moji & vbCrLf & BlankCheckValue(drs("syohin_su3"), TypeS.Str).ToString
                 End If
                 'フォントサイズ小さめを設定していた
                 'A6サイズの枠幅にあわせて調準数
@@ -353,12 +353,12 @@ Public Class Cpt_Prilato_tyumon_print
                 ' If any of the three amounts cannot be converted to Int64, the whole amount
                 ' column for this recipient is left undrawn. Blank or non-integer text counts as a
                 ' failed conversion.
-                ls_moji = Convert.ToInt64(BlankCheckValue(drs("syohin_amount"), TypeS.TypeNumeric)).ToString("#,##0")
-                If BlankCheckValue(drs("syohin_name2"), TypeS.TypeString).ToString <> "" Then
-                    ls_moji = ls_moji & vbCrLf & Convert.ToInt64(BlankCheckValue(drs("syohin_amount2"), TypeS.TypeString)).ToString("#,##0")
+                ls_moji = Convert.ToInt64(BlankCheckValue(drs("syohin_amount"), TypeS.Num)).ToString("#,##0")
+                If BlankCheckValue(drs("syohin_name2"), TypeS.Str).ToString <> "" Then
+                    ls_moji = ls_moji & vbCrLf & Convert.ToInt64(BlankCheckValue(drs("syohin_amount2"), TypeS.Str)).ToString("#,##0")
                 End If
-                If BlankCheckValue(drs("syohin_name3"), TypeS.TypeString).ToString <> "" Then
-                    ls_moji = ls_moji & vbCrLf & Convert.ToInt64(BlankCheckValue(drs("syohin_amount3"), TypeS.TypeString)).ToString("#,##0")
+                If BlankCheckValue(drs("syohin_name3"), TypeS.Str).ToString <> "" Then
+                    ls_moji = ls_moji & vbCrLf & Convert.ToInt64(BlankCheckValue(drs("syohin_amount3"), TypeS.Str)).ToString("#,##0")
                 End If
                 'フォントサイズ小さめを設定していた
                 'A6サイズの枠幅にあわせて調準数
@@ -370,7 +370,7 @@ Public Class Cpt_Prilato_tyumon_print
 
             'お届け通知要・不要を印字
             Try
-                ls_moji = BlankCheckValue("お届け通知　(  要 ・ 不要  ) ", TypeS.TypeString).ToString
+                ls_moji = BlankCheckValue("お届け通知　(  要 ・ 不要  ) ", TypeS.Str).ToString
                 PF.stringLT(ls_moji, CurrentX + 15.8, CurrentY + rowDiffY + 3.3, 12, 4, 0.6)
 
             Catch ex As Exception

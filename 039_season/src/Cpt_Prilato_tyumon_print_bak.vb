@@ -120,7 +120,7 @@ Public Class Cpt_Prilato_tyumon_print_bak
         For denti = 0 To 3
             lst.stringLC("630", CurrentX + 18.6, CurrentY + y1 + 0.3, 16, 1.3, 0.8)
             Try
-                lst.stringLT(BlankCheckValue(("お届け通知　(  要 ・ 不要  ) "), cmn.cmnModule.TypeS.S_String).ToString(), CurrentX + 15.8, CurrentY + y1 + 3.3, 12, 4, 0.6)
+                lst.stringLT(BlankCheckValue(("お届け通知　(  要 ・ 不要  ) "), cmn.cmnModule.TypeS.Str).ToString(), CurrentX + 15.8, CurrentY + y1 + 3.3, 12, 4, 0.6)
             Catch ex As Exception
             End Try
             y1 = y1 + x1
@@ -136,42 +136,42 @@ Public Class Cpt_Prilato_tyumon_print_bak
         For i = key To ds.Tables(0).Rows.Count - 1
             dr = ds.Tables(0).Rows(i)
             '伝票切り替えチェック
-            If key <> 0 And BlankCheckValue(dr.Item("irai_id"), cmn.cmnModule.TypeS.S_String).ToString <> zeniraiid Then
-                zeniraiid = BlankCheckValue(dr.Item("irai_id"), cmn.cmnModule.TypeS.S_String).ToString
+            If key <> 0 And BlankCheckValue(dr.Item("irai_id"), cmn.cmnModule.TypeS.Str).ToString <> zeniraiid Then
+                zeniraiid = BlankCheckValue(dr.Item("irai_id"), cmn.cmnModule.TypeS.Str).ToString
                 newirai = True
                 If denban_cnt <> 1 Then
                     GoTo pagonext
                 End If
             Else
-                zeniraiid = BlankCheckValue(dr.Item("irai_id"), cmn.cmnModule.TypeS.S_String).ToString
+                zeniraiid = BlankCheckValue(dr.Item("irai_id"), cmn.cmnModule.TypeS.Str).ToString
             End If
             ls_str = ""
-            zeniraiid = BlankCheckValue(dr.Item("irai_id"), cmn.cmnModule.TypeS.S_String).ToString
+            zeniraiid = BlankCheckValue(dr.Item("irai_id"), cmn.cmnModule.TypeS.Str).ToString
 
             If newirai = True Then
                 '郵便番号
-                ls_str = Mid(BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.S_String), 1, 3) + "-" + Mid(BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.S_String), 4)
+                ls_str = Mid(BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(dr.Item("irai_zip"), cmn.cmnModule.TypeS.Str), 4)
                 lst.stringLT(ls_str, CurrentX + 2.7, CurrentY + 1.4, 10, 8, 0.4)
 
                 lst.stringLT(zeniraiid, CurrentX + 6, CurrentY + 1.4, 10, 8, 0.5)
                 '住所1
-                ls_str = BlankCheckValue(dr.Item("irai_add1"), cmn.cmnModule.TypeS.S_String).ToString + BlankCheckValue(dr.Item("irai_add2"), cmn.cmnModule.TypeS.S_String).ToString
+                ls_str = BlankCheckValue(dr.Item("irai_add1"), cmn.cmnModule.TypeS.Str).ToString + BlankCheckValue(dr.Item("irai_add2"), cmn.cmnModule.TypeS.Str).ToString
                 lst.stringLT(ls_str, CurrentX + 1.2, CurrentY + 1.8, 12, 6.7, 0.5)
 
                 '住所2
-                ls_str = BlankCheckValue(dr.Item("irai_add3"), cmn.cmnModule.TypeS.S_String).ToString
+                ls_str = BlankCheckValue(dr.Item("irai_add3"), cmn.cmnModule.TypeS.Str).ToString
                 lst.stringLT(ls_str, CurrentX + 1.2, CurrentY + 2.3, 12, 6.7, 0.5)
 
 
                 '御発注会社名
-                ls_str = BlankCheckValue(dr.Item("irai_company"), cmn.cmnModule.TypeS.S_String).ToString
+                ls_str = BlankCheckValue(dr.Item("irai_company"), cmn.cmnModule.TypeS.Str).ToString
                 lst.stringLT(ls_str, CurrentX + 1.2, CurrentY + 2.8, 12, 6.7, 0.5)
 
                 '御発注者名
-                ls_str = BlankCheckValue(dr.Item("irai_name"), cmn.cmnModule.TypeS.S_String).ToString
+                ls_str = BlankCheckValue(dr.Item("irai_name"), cmn.cmnModule.TypeS.Str).ToString
                 lst.stringLT(ls_str, CurrentX + 2, CurrentY + 4, 16, 5, 0.6)
                 '御発注者電話番号
-                ls_str = BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.S_String).ToString
+                ls_str = BlankCheckValue(dr.Item("irai_tel"), cmn.cmnModule.TypeS.Str).ToString
                 lst.stringLT(ls_str, CurrentX + 4.4, CurrentY + 5.5, 16, 3.3, 0.6)
 
                 newirai = False
@@ -179,38 +179,38 @@ Public Class Cpt_Prilato_tyumon_print_bak
 
             Dim item_cnt As Integer = 0
 
-            If BlankCheckValue(dr.Item("syohin_name1"), cmn.cmnModule.TypeS.S_String) <> "" Then
+            If BlankCheckValue(dr.Item("syohin_name1"), cmn.cmnModule.TypeS.Str) <> "" Then
                 item_cnt = item_cnt + 1
             End If
-            If BlankCheckValue(dr.Item("syohin_name2"), cmn.cmnModule.TypeS.S_String) <> "" Then
+            If BlankCheckValue(dr.Item("syohin_name2"), cmn.cmnModule.TypeS.Str) <> "" Then
                 item_cnt = item_cnt + 1
             End If
-            If BlankCheckValue(dr.Item("syohin_name3"), cmn.cmnModule.TypeS.S_String) <> "" Then
+            If BlankCheckValue(dr.Item("syohin_name3"), cmn.cmnModule.TypeS.Str) <> "" Then
                 item_cnt = item_cnt + 1
             End If
 
             '商品欄
             '郵便番号
-            ls_str = Mid(BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.S_String), 1, 3) + "-" + Mid(BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.S_String), 4)
+            ls_str = Mid(BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(dr.Item("todoke_zip"), cmn.cmnModule.TypeS.Str), 4)
             lst.stringLT(ls_str, CurrentX + 2.7, CurrentY + y1, 10, 8, 0.4)
 
-            ls_str = BlankCheckValue(dr.Item("todoke_id"), cmn.cmnModule.TypeS.S_String).ToString
+            ls_str = BlankCheckValue(dr.Item("todoke_id"), cmn.cmnModule.TypeS.Str).ToString
             lst.stringLT(ls_str, CurrentX + 6, CurrentY + y1, 10, 2, 0.4)
             '住所1
-            ls_str = BlankCheckValue(dr.Item("todoke_add1"), cmn.cmnModule.TypeS.S_String).ToString + BlankCheckValue(dr.Item("todoke_add2"), cmn.cmnModule.TypeS.S_String).ToString
+            ls_str = BlankCheckValue(dr.Item("todoke_add1"), cmn.cmnModule.TypeS.Str).ToString + BlankCheckValue(dr.Item("todoke_add2"), cmn.cmnModule.TypeS.Str).ToString
             lst.stringLT(ls_str, CurrentX + 1.2, CurrentY + y1 + 0.4, 12, 8, 0.5)
             '住所2
-            ls_str = BlankCheckValue(dr.Item("todoke_add3"), cmn.cmnModule.TypeS.S_String).ToString
+            ls_str = BlankCheckValue(dr.Item("todoke_add3"), cmn.cmnModule.TypeS.Str).ToString
             lst.stringLT(ls_str, CurrentX + 1.2, CurrentY + y1 + 0.9, 12, 8, 0.5)
 
             '会社名
-            ls_str = BlankCheckValue(dr.Item("todoke_company"), cmn.cmnModule.TypeS.S_String).ToString
+            ls_str = BlankCheckValue(dr.Item("todoke_company"), cmn.cmnModule.TypeS.Str).ToString
             lst.stringLT(ls_str, CurrentX + 1.2, CurrentY + y1 + 1.3, 12, 8, 0.5)
 
             '得意先名
-            ls_str = BlankCheckValue(dr.Item("todoke_name"), cmn.cmnModule.TypeS.S_String).ToString
+            ls_str = BlankCheckValue(dr.Item("todoke_name"), cmn.cmnModule.TypeS.Str).ToString
             '敬称
-            Select Case BlankCheckValue(dr.Item("todoke_keisyo"), cmn.cmnModule.TypeS.S_String)
+            Select Case BlankCheckValue(dr.Item("todoke_keisyo"), cmn.cmnModule.TypeS.Str)
                 '1:様　2:御中　3:先生
                 Case "001"
                     ls_str = ls_str + " 様"
@@ -223,18 +223,18 @@ Public Class Cpt_Prilato_tyumon_print_bak
             End Select
             lst.stringLT(ls_str, CurrentX + 2, CurrentY + y1 + 2.5, 16, 5.5, 0.6)
             '電話番号
-            ls_str = BlankCheckValue(dr.Item("todoke_tel"), cmn.cmnModule.TypeS.S_String).ToString
+            ls_str = BlankCheckValue(dr.Item("todoke_tel"), cmn.cmnModule.TypeS.Str).ToString
             lst.stringLT(ls_str, CurrentX + 2, CurrentY + y1 + 3.3, 16, 8, 0.6)
 
             '商品名
-            ls_str = BlankCheckValue(dr.Item("syohin_name1"), cmn.cmnModule.TypeS.S_String).ToString
+            ls_str = BlankCheckValue(dr.Item("syohin_name1"), cmn.cmnModule.TypeS.Str).ToString
             ' The second and third goods lines are added only when that line has a name, so the
             ' quantity and amount columns stay in line with the names.
-            If Not BlankCheckValue(dr.Item("syohin_name2"), cmn.cmnModule.TypeS.S_String).ToString = "" Then
-                ls_str = ls_str + vbCrLf + BlankCheckValue(dr.Item("syohin_name2"), cmn.cmnModule.TypeS.S_String).ToString
+            If Not BlankCheckValue(dr.Item("syohin_name2"), cmn.cmnModule.TypeS.Str).ToString = "" Then
+                ls_str = ls_str + vbCrLf + BlankCheckValue(dr.Item("syohin_name2"), cmn.cmnModule.TypeS.Str).ToString
             End If
-            If Not BlankCheckValue(dr.Item("syohin_name3"), cmn.cmnModule.TypeS.S_String).ToString = "" Then
-                ls_str = ls_str + vbCrLf + BlankCheckValue(dr.Item("syohin_name3"), cmn.cmnModule.TypeS.S_String).ToString
+            If Not BlankCheckValue(dr.Item("syohin_name3"), cmn.cmnModule.TypeS.Str).ToString = "" Then
+                ls_str = ls_str + vbCrLf + BlankCheckValue(dr.Item("syohin_name3"), cmn.cmnModule.TypeS.Str).ToString
             End If
 
             lst.stringLC(ls_str, CurrentX + 10.3, CurrentY + y1 + 0.3, 16, 5, 0.8)
@@ -242,12 +242,12 @@ Public Class Cpt_Prilato_tyumon_print_bak
             ' the rest of the slot still prints.
             Try
                 'バインド項目設定（商品明細）
-                ls_str = Convert.ToInt64(BlankCheckValue(dr.Item("syohin_su"), cmn.cmnModule.TypeS.S_Currency)).ToString("#,##0")
-                If Not BlankCheckValue(dr.Item("syohin_name2"), cmn.cmnModule.TypeS.S_String).ToString = "" Then
-                    ls_str = ls_str + vbCrLf + BlankCheckValue(dr.Item("syohin_su2"), cmn.cmnModule.TypeS.S_String).ToString
+                ls_str = Convert.ToInt64(BlankCheckValue(dr.Item("syohin_su"), cmn.cmnModule.TypeS.Num)).ToString("#,##0")
+                If Not BlankCheckValue(dr.Item("syohin_name2"), cmn.cmnModule.TypeS.Str).ToString = "" Then
+                    ls_str = ls_str + vbCrLf + BlankCheckValue(dr.Item("syohin_su2"), cmn.cmnModule.TypeS.Str).ToString
                 End If
-                If Not BlankCheckValue(dr.Item("syohin_name3"), cmn.cmnModule.TypeS.S_String).ToString = "" Then
-                    ls_str = ls_str + vbCrLf + BlankCheckValue(dr.Item("syohin_su3"), cmn.cmnModule.TypeS.S_String).ToString
+                If Not BlankCheckValue(dr.Item("syohin_name3"), cmn.cmnModule.TypeS.Str).ToString = "" Then
+                    ls_str = ls_str + vbCrLf + BlankCheckValue(dr.Item("syohin_su3"), cmn.cmnModule.TypeS.Str).ToString
                 End If
                 lst.stringLC(ls_str, CurrentX + 15.8, CurrentY + y1 + 0.3, 16, 1, 0.8)
 
@@ -255,12 +255,12 @@ Public Class Cpt_Prilato_tyumon_print_bak
             End Try
             Try
                 'バインド項目設定（商品明細）
-                ls_str = Convert.ToInt64(BlankCheckValue(dr.Item("syohin_amount"), cmn.cmnModule.TypeS.S_Currency)).ToString("#,##0")
-                If Not BlankCheckValue(dr.Item("syohin_name2"), cmn.cmnModule.TypeS.S_String).ToString = "" Then
-                    ls_str = ls_str + vbCrLf + Convert.ToInt64(BlankCheckValue(dr.Item("syohin_amount2"), cmn.cmnModule.TypeS.S_String)).ToString("#,##0")
+                ls_str = Convert.ToInt64(BlankCheckValue(dr.Item("syohin_amount"), cmn.cmnModule.TypeS.Num)).ToString("#,##0")
+                If Not BlankCheckValue(dr.Item("syohin_name2"), cmn.cmnModule.TypeS.Str).ToString = "" Then
+                    ls_str = ls_str + vbCrLf + Convert.ToInt64(BlankCheckValue(dr.Item("syohin_amount2"), cmn.cmnModule.TypeS.Str)).ToString("#,##0")
                 End If
-                If Not BlankCheckValue(dr.Item("syohin_name3"), cmn.cmnModule.TypeS.S_String).ToString = "" Then
-                    ls_str = ls_str + vbCrLf + Convert.ToInt64(BlankCheckValue(dr.Item("syohin_amount3"), cmn.cmnModule.TypeS.S_String)).ToString("#,##0")
+                If Not BlankCheckValue(dr.Item("syohin_name3"), cmn.cmnModule.TypeS.Str).ToString = "" Then
+                    ls_str = ls_str + vbCrLf + Convert.ToInt64(BlankCheckValue(dr.Item("syohin_amount3"), cmn.cmnModule.TypeS.Str)).ToString("#,##0")
                 End If
                 lst.stringLC(ls_str, CurrentX + 17.0, CurrentY + y1 + 0.3, 16, 1.5, 0.8)
 

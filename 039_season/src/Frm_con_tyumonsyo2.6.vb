@@ -27,7 +27,7 @@ Partial Public Class Frm_con_tyumonsyo2
                 For Each dr As DataRow In ds.Tables(0).Rows
                     ' Items keep the query order (searchcd, then name). SetData finds rows by
                     ' value, so this order does not affect restoring checks.
-                    ckxlb_cust_bunrui2.Items.Add(BlankCheckValue(dr("cust_bunrui2"), TypeS.StringType))
+                    ckxlb_cust_bunrui2.Items.Add(BlankCheckValue(dr("cust_bunrui2"), TypeS.Str))
                 Next
             End If
         End If

@@ -370,8 +370,8 @@ Partial Public Class Frm_season_print
         Dim i As Integer = 0
         If mydataset.Tables(0).Rows.Count > 0 Then
             For Each r As DataRow In mydataset.Tables(0).Rows()
-                ListPriority.Add(BlankCheckValue(r.Item("priority_cd"), TypeS.Char))
-                ListPriority_Name.Add(BlankCheckValue(r.Item("priority_name"), TypeS.Char))
+                ListPriority.Add(BlankCheckValue(r.Item("priority_cd"), TypeS.Str))
+                ListPriority_Name.Add(BlankCheckValue(r.Item("priority_name"), TypeS.Str))
             Next
         End If
 
@@ -502,8 +502,8 @@ Partial Public Class Frm_season_print
 
             If mydataset.Tables(0).Rows.Count > 0 Then
                 For Each r As DataRow In mydataset.Tables(0).Rows()
-                    ListDentype.Add(BlankCheckValue(r.Item("dentype"), TypeS.Char))
-                    cbo_dentype.Items.Add(BlankCheckValue(r.Item("denname"), TypeS.Char))
+                    ListDentype.Add(BlankCheckValue(r.Item("dentype"), TypeS.Str))
+                    cbo_dentype.Items.Add(BlankCheckValue(r.Item("denname"), TypeS.Str))
                 Next
             End If
 
@@ -521,8 +521,8 @@ Partial Public Class Frm_season_print
 
             If mydataset.Tables(0).Rows.Count > 0 Then
                 For Each r As DataRow In mydataset.Tables(0).Rows()
-                    ListDentype.Add(BlankCheckValue(r.Item("dentype"), TypeS.Char))
-                    cbo_dentype.Items.Add(BlankCheckValue(r.Item("denname"), TypeS.Char))
+                    ListDentype.Add(BlankCheckValue(r.Item("dentype"), TypeS.Str))
+                    cbo_dentype.Items.Add(BlankCheckValue(r.Item("denname"), TypeS.Str))
                 Next
             End If
 
@@ -579,8 +579,8 @@ Partial Public Class Frm_season_print
 
             If mydataset.Tables(0).Rows.Count > 0 Then
                 For Each r As DataRow In mydataset.Tables(0).Rows()
-                    ListDentype.Add(BlankCheckValue(r.Item("dentype"), TypeS.Char))
-                    cbo_dentype.Items.Add(BlankCheckValue(r.Item("denname"), TypeS.Char))
+                    ListDentype.Add(BlankCheckValue(r.Item("dentype"), TypeS.Str))
+                    cbo_dentype.Items.Add(BlankCheckValue(r.Item("denname"), TypeS.Str))
                 Next
             End If
 

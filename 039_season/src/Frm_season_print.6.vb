@@ -604,13 +604,13 @@ Partial Public Class Frm_season_print
                                 If syohin_flg Then
                                     rn2 = ""
                                 Else
-                                    rn2 = BlankCheckValue(ldr("syohin_id"), TypeS.nullToString)
+                                    rn2 = BlankCheckValue(ldr("syohin_id"), TypeS.Str)
                                 End If
 
                                 If suryo_flg Then
                                     rn3 = "0"
                                 Else
-                                    rn3 = BlankCheckValue(ldr("syohin_su"), TypeS.nullToString)
+                                    rn3 = BlankCheckValue(ldr("syohin_su"), TypeS.Str)
                                 End If
 
                                 wk_sql1(0) = "@company_cd"

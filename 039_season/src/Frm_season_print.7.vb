@@ -169,14 +169,14 @@ Partial Public Class Frm_season_print
                                 '商品は日付別
                                 ls_syohin_cd = ""
                             Else
-                                ls_syohin_cd = BlankCheckValue(row("syohin_id"), TypeS.StringType)
+                                ls_syohin_cd = BlankCheckValue(row("syohin_id"), TypeS.Str)
                             End If
                             '数量
                             If suryo_flg = True Then
                                 '数量は日付別
                                 ls_suryou = "0"
                             Else
-                                ls_suryou = BlankCheckValue(row("syohin_su"), TypeS.StringType)
+                                ls_suryou = BlankCheckValue(row("syohin_su"), TypeS.Str)
                             End If
 
                             is_insparaname(0) = "@company_cd"

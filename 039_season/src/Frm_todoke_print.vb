@@ -105,8 +105,8 @@ Public Class Frm_todoke_print
                         'データを追加する
                         model.AddRows(ll_count, 1)
                         model.SetValue(ll_count, 0, False)
-                        If BlankCheckValue(dr("Customer_name"), TypeS.TypeString) <> "" Then
-                            model.SetValue(ll_count, 1, BlankCheckValue(dr("Customer_name"), TypeS.TypeString))
+                        If BlankCheckValue(dr("Customer_name"), TypeS.Str) <> "" Then
+                            model.SetValue(ll_count, 1, BlankCheckValue(dr("Customer_name"), TypeS.Str))
                         End If
 
 
@@ -114,29 +114,29 @@ Public Class Frm_todoke_print
                         model.SetValue(ll_count, 11, Date.Today.Date.AddDays(1))
                         model.SetValue(ll_count, 15, 1)
 
-                        If BlankCheckValue(dr("Customer_name2"), TypeS.TypeString) <> "" Then
-                            model.SetValue(ll_count, 16, BlankCheckValue(dr("Customer_name2"), TypeS.TypeString))
+                        If BlankCheckValue(dr("Customer_name2"), TypeS.Str) <> "" Then
+                            model.SetValue(ll_count, 16, BlankCheckValue(dr("Customer_name2"), TypeS.Str))
                         End If
-                        If BlankCheckValue(dr("Customer_kana"), TypeS.TypeString) <> "" Then
-                            model.SetValue(ll_count, 17, BlankCheckValue(dr("Customer_kana"), TypeS.TypeString))
+                        If BlankCheckValue(dr("Customer_kana"), TypeS.Str) <> "" Then
+                            model.SetValue(ll_count, 17, BlankCheckValue(dr("Customer_kana"), TypeS.Str))
                         End If
-                        If BlankCheckValue(dr("Customer_zip"), TypeS.TypeString) <> "" Then
+                        If BlankCheckValue(dr("Customer_zip"), TypeS.Str) <> "" Then
                             model.SetValue(ll_count, 18, dr("Customer_zip"))
                         End If
-                        If BlankCheckValue(dr("Customer_add1"), TypeS.TypeString) <> "" Then
-                            model.SetValue(ll_count, 19, BlankCheckValue(dr("Customer_add1"), TypeS.TypeString))
+                        If BlankCheckValue(dr("Customer_add1"), TypeS.Str) <> "" Then
+                            model.SetValue(ll_count, 19, BlankCheckValue(dr("Customer_add1"), TypeS.Str))
                         End If
-                        If BlankCheckValue(dr("Customer_add2"), TypeS.TypeString) <> "" Then
-                            model.SetValue(ll_count, 20, BlankCheckValue(dr("Customer_add2"), TypeS.TypeString))
+                        If BlankCheckValue(dr("Customer_add2"), TypeS.Str) <> "" Then
+                            model.SetValue(ll_count, 20, BlankCheckValue(dr("Customer_add2"), TypeS.Str))
                         End If
-                        If BlankCheckValue(dr("Customer_add3"), TypeS.TypeString) <> "" Then
-                            model.SetValue(ll_count, 21, BlankCheckValue(dr("Customer_add3"), TypeS.TypeString))
+                        If BlankCheckValue(dr("Customer_add3"), TypeS.Str) <> "" Then
+                            model.SetValue(ll_count, 21, BlankCheckValue(dr("Customer_add3"), TypeS.Str))
                         End If
-                        If BlankCheckValue(dr("Customer_tel"), TypeS.TypeString) <> "" Then
-                            model.SetValue(ll_count, 22, BlankCheckValue(dr("Customer_tel"), TypeS.TypeString))
+                        If BlankCheckValue(dr("Customer_tel"), TypeS.Str) <> "" Then
+                            model.SetValue(ll_count, 22, BlankCheckValue(dr("Customer_tel"), TypeS.Str))
                         End If
-                        If BlankCheckValue(dr("Customer_fax"), TypeS.TypeString) <> "" Then
-                            model.SetValue(ll_count, 23, BlankCheckValue(dr("Customer_fax"), TypeS.TypeString))
+                        If BlankCheckValue(dr("Customer_fax"), TypeS.Str) <> "" Then
+                            model.SetValue(ll_count, 23, BlankCheckValue(dr("Customer_fax"), TypeS.Str))
                         End If
 
                         ' The flags are stored as text. Only "1" ticks the box; anything else,
@@ -164,8 +164,8 @@ Public Class Frm_todoke_print
                             model.SetValue(ll_count, 27, dr("cust_bunrui").ToString)
                         End If
 
-                        If BlankCheckValue(dr("cust_memo"), TypeS.TypeString) <> "" Then
-                            model.SetValue(ll_count, 28, BlankCheckValue(dr("cust_memo"), TypeS.TypeString))
+                        If BlankCheckValue(dr("cust_memo"), TypeS.Str) <> "" Then
+                            model.SetValue(ll_count, 28, BlankCheckValue(dr("cust_memo"), TypeS.Str))
                         End If
 
 
@@ -176,7 +176,7 @@ Public Class Frm_todoke_print
 
                         model.SetValue(ll_count, 30, dr("Customer_id"))
                         model.SetValue(ll_count, 31, 0)
-                        model.SetValue(ll_count, 32, BlankCheckValue(dr("keisyo"), TypeS.TypeString))
+                        model.SetValue(ll_count, 32, BlankCheckValue(dr("keisyo"), TypeS.Str))
 
 
                         ll_count += 1
@@ -221,7 +221,7 @@ Public Class Frm_todoke_print
         ' is empty or not numeric.
         cls_den.SearchKeyDenpyoName(Convert.ToInt64(is_okurijo).ToString, ClsGloval.gs_company)
 
-        kogutiTyouhyou = CStr(BlankCheckValue(cls_den.KogutiFlg, TypeS.TypeString))
+        kogutiTyouhyou = CStr(BlankCheckValue(cls_den.KogutiFlg, TypeS.Str))
 
         cls_den.Dispose()
 
@@ -289,17 +289,17 @@ Public Class Frm_todoke_print
 
                 '商品情報を取得
                 Dim syohin As New print.str_syohin_print
-                syohin.hinmei = BlankCheckValue(fps_list.Cells(ii, 2).Value, TypeS.TypeString).ToString
+                syohin.hinmei = BlankCheckValue(fps_list.Cells(ii, 2).Value, TypeS.Str).ToString
                 syohin.syocd = ""
-                syohin.suryo = BlankCheckValue(fps_list.Cells(ii, 4).Value, TypeS.TypeString).ToString()
+                syohin.suryo = BlankCheckValue(fps_list.Cells(ii, 4).Value, TypeS.Str).ToString()
                 syohin.tanka = ""
                 syohin.syocd2 = ""
-                syohin.hinmei2 = BlankCheckValue(fps_list.Cells(ii, 5).Value, TypeS.TypeString).ToString()
-                syohin.suryo2 = BlankCheckValue(fps_list.Cells(ii, 7).Value, TypeS.TypeString).ToString()
+                syohin.hinmei2 = BlankCheckValue(fps_list.Cells(ii, 5).Value, TypeS.Str).ToString()
+                syohin.suryo2 = BlankCheckValue(fps_list.Cells(ii, 7).Value, TypeS.Str).ToString()
                 syohin.tanka2 = ""
                 syohin.syocd3 = ""
-                syohin.hinmei3 = BlankCheckValue(fps_list.Cells(ii, 8).Value, TypeS.TypeString).ToString()
-                syohin.suryo3 = BlankCheckValue(fps_list.Cells(ii, 10).Value, TypeS.TypeString).ToString()
+                syohin.hinmei3 = BlankCheckValue(fps_list.Cells(ii, 8).Value, TypeS.Str).ToString()
+                syohin.suryo3 = BlankCheckValue(fps_list.Cells(ii, 10).Value, TypeS.Str).ToString()
                 syohin.tanka3 = ""
                 ' 受注日付
                 If joken.UketukeNonPrint = True Then
@@ -337,7 +337,7 @@ Public Class Frm_todoke_print
                 If joken.SoryoNonPrint = True Then
                     syohin.soryo = ""
                 Else
-                    syohin.soryo = BlankCheckValue(fps_list.Cells(ii, 13).Value, TypeS.TypeString).ToString()
+                    syohin.soryo = BlankCheckValue(fps_list.Cells(ii, 13).Value, TypeS.Str).ToString()
                 End If
 
                 If joken.DennoNonPrint = True Then
@@ -356,14 +356,14 @@ Public Class Frm_todoke_print
                 ' 配達希望日
                 If joken.HaitatuNonPrint = True Then
                 Else
-                    If BlankCheckValue(fps_list.Cells(ii, 11).Value, TypeS.TypeString).ToString Is Nothing Then
+                    If BlankCheckValue(fps_list.Cells(ii, 11).Value, TypeS.Str).ToString Is Nothing Then
                     Else
-                        If BlankCheckValue(fps_list.Cells(ii, 11).Value, TypeS.TypeString).ToString = "" Then
+                        If BlankCheckValue(fps_list.Cells(ii, 11).Value, TypeS.Str).ToString = "" Then
                         Else
                             ' Column 11 holds a Date after load, but a "yyyy/MM/dd" string after a
                             ' calendar pick. Both pass through text here before being converted
                             ' back.
-                            syohin.hasoubi = Convert.ToDateTime(BlankCheckValue(fps_list.Cells(ii, 11).Value, TypeS.TypeString).ToString)
+                            syohin.hasoubi = Convert.ToDateTime(BlankCheckValue(fps_list.Cells(ii, 11).Value, TypeS.Str).ToString)
                         End If
                     End If
                 End If
@@ -403,7 +403,7 @@ Public Class Frm_todoke_print
 
                 ' The slip code is passed unpadded, as in the lookup above. Copies come from
                 ' column 15 as a Decimal and default to 1 at load.
-                st = print.mod_den.f_get_print_exe(Convert.ToInt64(is_okurijo).ToString, kyaku, haita, syohin, Convert.ToDecimal(BlankCheckValue(fps_list.Cells(ii, 15).Value, TypeS.TypeNumber)), joken.HasouPrint, joken.PreviewFlg, ClsGloval.gs_company, joken, Nothing, Nothing)
+                st = print.mod_den.f_get_print_exe(Convert.ToInt64(is_okurijo).ToString, kyaku, haita, syohin, Convert.ToDecimal(BlankCheckValue(fps_list.Cells(ii, 15).Value, TypeS.Num)), joken.HasouPrint, joken.PreviewFlg, ClsGloval.gs_company, joken, Nothing, Nothing)
 
                 ' Printing stops at the first failing row. Rows before it have already been sent,
                 ' and small-parcel label printing below is not started.

@@ -97,22 +97,22 @@ Public Class Cpt_GaldenexSantyoku_print
         Dim flg As Boolean = False
         Dim nebikiAmount As Long = 0
         For Each dr As DataRow In ds.Seikyusyo
-            If HashSeikyu.ContainsKey(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Numb).ToString) Then
-                Dim d() As Long = HashSeikyu.Item(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Numb).ToString)
-                d(0) += BlankCheckValue(dr.Item("amount"), TypeS.Numb)
-                HashSeikyu.Item(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Numb).ToString) = d
+            If HashSeikyu.ContainsKey(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Num).ToString) Then
+                Dim d() As Long = HashSeikyu.Item(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Num).ToString)
+                d(0) += BlankCheckValue(dr.Item("amount"), TypeS.Num)
+                HashSeikyu.Item(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Num).ToString) = d
             Else
                 ' Slot 0 sums amount per seikyu_no, slot 1 stays 0. This runs before the discount
                 ' row is appended, so the discount is not part of the sum.
-                Dim d() As Long = {BlankCheckValue(dr.Item("amount"), TypeS.Numb), 0}
-                HashSeikyu.Add(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Numb).ToString, d)
+                Dim d() As Long = {BlankCheckValue(dr.Item("amount"), TypeS.Num), 0}
+                HashSeikyu.Add(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Num).ToString, d)
             End If
 
             ' Only one discount row is added, after the last row, with the last nonzero
             ' nebiki_amount found in the table.
-            If BlankCheckValue(dr.Item("nebiki_amount"), TypeS.Numb) <> 0 Then
+            If BlankCheckValue(dr.Item("nebiki_amount"), TypeS.Num) <> 0 Then
                 flg = True
-                nebikiAmount = BlankCheckValue(dr.Item("nebiki_amount"), TypeS.Numb)
+                nebikiAmount = BlankCheckValue(dr.Item("nebiki_amount"), TypeS.Num)
             End If
 
         Next
@@ -147,14 +147,14 @@ Public Class Cpt_GaldenexSantyoku_print
 
         Dim strArr As String()
 
-        strArr = BlankCheckValue(dr.Item("company_yubinaccount_no"), TypeS.Char).ToString.Split(CType("-", Char))
+        strArr = BlankCheckValue(dr.Item("company_yubinaccount_no"), TypeS.Str).ToString.Split(CType("-", Char))
         If strArr.Length = 3 Then
             ' Builds a 13-character account number from three dash-separated parts. For example,
             ' "00120-3-45678" gives "00120" & "3" & "  45678". Any other number of parts leaves it
             ' empty.
             str_kouzabango = strArr(0).PadRight(5, CType(" ", Char)) & strArr(1) & strArr(2).PadLeft(7, CType(" ", Char))
         End If
-        str_kouzamei = (BlankCheckValue(dr.Item("company_yubinaccount_name"), TypeS.Char).ToString)
+        str_kouzamei = (BlankCheckValue(dr.Item("company_yubinaccount_name"), TypeS.Str).ToString)
 
         Dim Tankasuuzi(7) As String
         Dim denwasuuzi(13) As String
@@ -203,16 +203,16 @@ Public Class Cpt_GaldenexSantyoku_print
         Dim seikyuYubin As String = ""
 
 
-        seikyuYubin = "〒 " & Mid((BlankCheckValue(dr.Item("Customer_zip"), TypeS.Char)), 1, 3) & _
-                    "-" & Mid((BlankCheckValue(dr.Item("Customer_zip"), TypeS.Char)), 4)
-        tel = CStr((BlankCheckValue(dr.Item("Customer_tel"), TypeS.Char)).ToString)
-        add = CStr((BlankCheckValue(dr.Item("Customer_add1"), TypeS.Char)).ToString) & _
-                CStr((BlankCheckValue(dr.Item("Customer_add2"), TypeS.Char)).ToString)
-        add_bu = CStr((BlankCheckValue(dr.Item("Customer_add3"), TypeS.Char)).ToString)
-        name2 = CStr((BlankCheckValue(dr.Item("Customer_name2"), TypeS.Char)).ToString)
-        name = CStr((BlankCheckValue(dr.Item("Customer_name"), TypeS.Char)).ToString)
+        seikyuYubin = "〒 " & Mid((BlankCheckValue(dr.Item("Customer_zip"), TypeS.Str)), 1, 3) & _
+                    "-" & Mid((BlankCheckValue(dr.Item("Customer_zip"), TypeS.Str)), 4)
+        tel = CStr((BlankCheckValue(dr.Item("Customer_tel"), TypeS.Str)).ToString)
+        add = CStr((BlankCheckValue(dr.Item("Customer_add1"), TypeS.Str)).ToString) & _
+                CStr((BlankCheckValue(dr.Item("Customer_add2"), TypeS.Str)).ToString)
+        add_bu = CStr((BlankCheckValue(dr.Item("Customer_add3"), TypeS.Str)).ToString)
+        name2 = CStr((BlankCheckValue(dr.Item("Customer_name2"), TypeS.Str)).ToString)
+        name = CStr((BlankCheckValue(dr.Item("Customer_name"), TypeS.Str)).ToString)
         ' "001" and any unknown code print 様, "002" prints 御中, and "003" prints 先生.
-        Select Case BlankCheckValue(dr.Item("keisyo"), TypeS.Char)
+        Select Case BlankCheckValue(dr.Item("keisyo"), TypeS.Str)
             Case "001"
                 name += " 様"
             Case "002"
@@ -222,9 +222,9 @@ Public Class Cpt_GaldenexSantyoku_print
             Case Else
                 name += " 様"
         End Select
-        Customer_code = CStr((BlankCheckValue(dr.Item("seikyu_cd"), TypeS.Char)).ToString)
+        Customer_code = CStr((BlankCheckValue(dr.Item("seikyu_cd"), TypeS.Str)).ToString)
         ' For example, seikyu_no 42 prints as "000042".
-        seikyu_no = Convert.ToInt64(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Numb)).ToString("000000")
+        seikyu_no = Convert.ToInt64(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Num)).ToString("000000")
 
         clst.stringLT("請求No:" & seikyu_no, CurrentX + 9.0, CurrentY + 23, 12, 3, 0.5)
         clst.stringLT("お客様番号:" & Customer_code, CurrentX + 9.0, CurrentY + 23.5, 12, 3, 0.5)
@@ -340,13 +340,13 @@ Public Class Cpt_GaldenexSantyoku_print
             ' A change of seikyu_no ends the page, so each bill starts on a new page. Rows of one
             ' bill must be contiguous, because the totals are summed over the whole table. On the
             ' first row (key 0) this only records the number.
-            If key <> 0 And zenseikyuno <> BlankCheckValue(dr.Item("seikyu_no"), TypeS.Char).ToString Then
-                zenseikyuno = BlankCheckValue(dr.Item("seikyu_no"), TypeS.Char).ToString
+            If key <> 0 And zenseikyuno <> BlankCheckValue(dr.Item("seikyu_no"), TypeS.Str).ToString Then
+                zenseikyuno = BlankCheckValue(dr.Item("seikyu_no"), TypeS.Str).ToString
                 firstflg = True
                 SeikyuFirst = True
                 Exit For
             Else
-                zenseikyuno = BlankCheckValue(dr.Item("seikyu_no"), TypeS.Char).ToString
+                zenseikyuno = BlankCheckValue(dr.Item("seikyu_no"), TypeS.Str).ToString
             End If
 
             If imaxrow <= imax Then
@@ -359,30 +359,30 @@ Public Class Cpt_GaldenexSantyoku_print
                 If firstflg = True Then
 
                     'Customer
-                    str = Mid(BlankCheckValue(dr.Item("Customer_zip"), TypeS.Char), 1, 3) & _
-                          "-" & Mid(BlankCheckValue(dr.Item("Customer_zip"), TypeS.Char), 4)
+                    str = Mid(BlankCheckValue(dr.Item("Customer_zip"), TypeS.Str), 1, 3) & _
+                          "-" & Mid(BlankCheckValue(dr.Item("Customer_zip"), TypeS.Str), 4)
 
                     clst.stringLT("〒 " & str, CurrentX + 0.5, CurrentY + 1.0, 10, 8.0, 0.4)
-                    str = CStr((BlankCheckValue(dr.Item("Customer_add1"), TypeS.Char)).ToString) & _
-                            CStr((BlankCheckValue(dr.Item("Customer_add2"), TypeS.Char)).ToString)
+                    str = CStr((BlankCheckValue(dr.Item("Customer_add1"), TypeS.Str)).ToString) & _
+                            CStr((BlankCheckValue(dr.Item("Customer_add2"), TypeS.Str)).ToString)
                     clst.stringLT(str, CurrentX + 0.5, CurrentY + 1.4, 12, 8, 0.5)
 
-                    str = CStr((BlankCheckValue(dr.Item("Customer_add3"), TypeS.Char)).ToString)
+                    str = CStr((BlankCheckValue(dr.Item("Customer_add3"), TypeS.Str)).ToString)
                     clst.stringLT(str, CurrentX + 0.5, CurrentY + 1.9, 12, 8, 0.5)
 
-                    str = CStr((BlankCheckValue(dr.Item("Customer_name2"), TypeS.Char)).ToString)
+                    str = CStr((BlankCheckValue(dr.Item("Customer_name2"), TypeS.Str)).ToString)
                     clst.stringLT(str, CurrentX + 0.5, CurrentY + 2.4, 12, 8, 0.5)
 
-                    str = CStr((BlankCheckValue(dr.Item("Customer_name"), TypeS.Char)).ToString)
+                    str = CStr((BlankCheckValue(dr.Item("Customer_name"), TypeS.Str)).ToString)
                     clst.stringLT(str, CurrentX + 0.5, CurrentY + 3.5, 16, 8, 0.6)
 
 
-                    str = CStr((BlankCheckValue("TEL " + dr.Item("Customer_tel"), TypeS.Char)).ToString)
+                    str = CStr((BlankCheckValue("TEL " + dr.Item("Customer_tel"), TypeS.Str)).ToString)
                     If is_telVisible Then
                         clst.stringLT(str, CurrentX + 6.0, CurrentY + 4.3, 10, 8, 0.4)
                     End If
                     '納品日
-                    str = CStr((BlankCheckValue(dr.Item("seikyu_dt"), TypeS.Char)).ToString)
+                    str = CStr((BlankCheckValue(dr.Item("seikyu_dt"), TypeS.Str)).ToString)
                     If str = "" Then
 
                     Else
@@ -396,31 +396,31 @@ Public Class Cpt_GaldenexSantyoku_print
                     clst.stringLT(str, CurrentX + 15.4, CurrentY + 1.0, 10, 3, 0.4)
                     '当方
                     '所属
-                    str = CStr((BlankCheckValue(dr.Item("company_name"), TypeS.Char)).ToString)
+                    str = CStr((BlankCheckValue(dr.Item("company_name"), TypeS.Str)).ToString)
                     clst.stringLT(str, CurrentX + 10.0, CurrentY + 1.5, 14, 8, 0.6)
-                    str = CStr((BlankCheckValue(dr.Item("daihyo_name"), TypeS.Char)).ToString)
+                    str = CStr((BlankCheckValue(dr.Item("daihyo_name"), TypeS.Str)).ToString)
                     clst.stringLT(str, CurrentX + 10.0, CurrentY + 2.1, 12, 8, 0.6)
 
-                    str = Mid(BlankCheckValue(dr.Item("company_zip"), TypeS.Char), 1, 3) & _
-                            "-" & Mid(BlankCheckValue(dr.Item("company_zip"), TypeS.Char), 4)
+                    str = Mid(BlankCheckValue(dr.Item("company_zip"), TypeS.Str), 1, 3) & _
+                            "-" & Mid(BlankCheckValue(dr.Item("company_zip"), TypeS.Str), 4)
                     clst.stringLT("〒 " & str, CurrentX + 10.0, CurrentY + 2.7, 10, 8, 0.4)
 
-                    str = CStr((BlankCheckValue(dr.Item("company_add1"), TypeS.Char)).ToString)
+                    str = CStr((BlankCheckValue(dr.Item("company_add1"), TypeS.Str)).ToString)
                     clst.stringLT(str, CurrentX + 10.0, CurrentY + 3.1, 10, 8, 0.4)
-                    str = CStr((BlankCheckValue(dr.Item("company_add2"), TypeS.Char)).ToString)
+                    str = CStr((BlankCheckValue(dr.Item("company_add2"), TypeS.Str)).ToString)
                     clst.stringLT(str, CurrentX + 10.0, CurrentY + 3.5, 10, 8, 0.4)
                     'TEL
-                    str = "TEL " & CStr((BlankCheckValue(dr.Item("company_tel"), TypeS.Char)).ToString)
-                    str += "  FAX " & CStr((BlankCheckValue(dr.Item("company_fax"), TypeS.Char)).ToString)
+                    str = "TEL " & CStr((BlankCheckValue(dr.Item("company_tel"), TypeS.Str)).ToString)
+                    str += "  FAX " & CStr((BlankCheckValue(dr.Item("company_fax"), TypeS.Str)).ToString)
                     clst.stringLT(str, CurrentX + 10.0, CurrentY + 3.9, 10, 8, 0.4)
 
-                    str = CStr((BlankCheckValue(dr.Item("biko1"), TypeS.Char)).ToString)
-                    str += vbCrLf & CStr((BlankCheckValue(dr.Item("biko2"), TypeS.Char)).ToString)
+                    str = CStr((BlankCheckValue(dr.Item("biko1"), TypeS.Str)).ToString)
+                    str += vbCrLf & CStr((BlankCheckValue(dr.Item("biko2"), TypeS.Str)).ToString)
                     clst.stringLT(str, CurrentX + 10.0, CurrentY + 4.5, 10, 8, 1)
 
                     '請求No
                     Try
-                        str = Convert.ToInt64(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Numb)).ToString("000000")
+                        str = Convert.ToInt64(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Num)).ToString("000000")
                         clst.stringLT(str, CurrentX + 2.7, CurrentY + 4.8, 11, 2, 0.5)
                     Catch ex As Exception
 
@@ -431,9 +431,9 @@ Public Class Cpt_GaldenexSantyoku_print
 
                     ' The key must be built exactly as in ue_query, the numeric seikyu_no turned
                     ' to a string, or the lookup finds nothing.
-                    totalAmount = HashSeikyu.Item(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Numb).ToString)(0)
-                    totalTax = HashSeikyu.Item(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Numb).ToString)(1)
-                    totalnebiki = BlankCheckValue(dr.Item("nebiki_amount"), TypeS.Numb)
+                    totalAmount = HashSeikyu.Item(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Num).ToString)(0)
+                    totalTax = HashSeikyu.Item(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Num).ToString)(1)
+                    totalnebiki = BlankCheckValue(dr.Item("nebiki_amount"), TypeS.Num)
 
                     ' The header block prints on every page, but the totals and the payment slip
                     ' print only on the first page of a bill. SeikyuFirst is set again only when a
@@ -441,27 +441,27 @@ Public Class Cpt_GaldenexSantyoku_print
                     If SeikyuFirst Then
                         'Amountとか合計
 
-                        str = BlankCheckValue((totalAmount - totalnebiki), TypeS.Numb).ToString
+                        str = BlankCheckValue((totalAmount - totalnebiki), TypeS.Num).ToString
                         clst.stringRC(str, CurrentX + 6.1, CurrentY + 6.1, 2.8, 0.8, 15)
                         '消費税
-                        If BlankCheckValue(dr.Item("tax_kbn"), TypeS.Char).ToString = "0" Then
-                            str = BlankCheckValue(dr.Item("seikyu_tax"), TypeS.Numb).ToString
+                        If BlankCheckValue(dr.Item("tax_kbn"), TypeS.Str).ToString = "0" Then
+                            str = BlankCheckValue(dr.Item("seikyu_tax"), TypeS.Num).ToString
                             clst.stringRC(str, CurrentX + 9.1, CurrentY + 6.1, 2.8, 0.8, 15)
                             '内消費税
-                            str = BlankCheckValue((totalAmount + BlankCheckValue(dr.Item("seikyu_tax"), TypeS.Numb) - totalnebiki), TypeS.Numb).ToString
+                            str = BlankCheckValue((totalAmount + BlankCheckValue(dr.Item("seikyu_tax"), TypeS.Num) - totalnebiki), TypeS.Num).ToString
                             clst.stringRC(str, CurrentX + 15.0, CurrentY + 6.1, 2.8, 0.8, 15)
                         Else
-                            str = BlankCheckValue(totalAmount - totalnebiki, TypeS.Numb).ToString
+                            str = BlankCheckValue(totalAmount - totalnebiki, TypeS.Num).ToString
                             clst.stringRC(str, CurrentX + 14.8, CurrentY + 6.1, 2.8, 0.8, 15)
                         End If
 
                         ' The slip amount must match the total printed just above for the same
                         ' tax_kbn.
-                        If BlankCheckValue(dr.Item("tax_kbn"), TypeS.Char).ToString = "0" Then
+                        If BlankCheckValue(dr.Item("tax_kbn"), TypeS.Str).ToString = "0" Then
                             '内訳
-                            G_Hurikae2(dr, BlankCheckValue((totalAmount + BlankCheckValue(dr.Item("seikyu_tax"), TypeS.Numb) - totalnebiki), TypeS.Numb), clst)
+                            G_Hurikae2(dr, BlankCheckValue((totalAmount + BlankCheckValue(dr.Item("seikyu_tax"), TypeS.Num) - totalnebiki), TypeS.Num), clst)
                         Else
-                            G_Hurikae2(dr, BlankCheckValue(totalAmount - totalnebiki, TypeS.Numb), clst)
+                            G_Hurikae2(dr, BlankCheckValue(totalAmount - totalnebiki, TypeS.Num), clst)
                         End If
                         SeikyuFirst = False
 
@@ -470,15 +470,15 @@ Public Class Cpt_GaldenexSantyoku_print
 
                     firstflg = False
                 End If
-                If BlankCheckValue(dr.Item("todoke_id"), TypeS.Char).ToString <> zensyori_todoke_id _
-                Or BlankCheckValue(dr.Item("denno"), TypeS.Char).ToString <> zenDenno Then
-                    zensyori_todoke_id = BlankCheckValue(dr.Item("todoke_id"), TypeS.Char).ToString
-                    zenDenno = BlankCheckValue(dr.Item("denno"), TypeS.Char).ToString
-                    str = BlankCheckValue(dr.Item("todoke_id"), TypeS.Char).ToString
+                If BlankCheckValue(dr.Item("todoke_id"), TypeS.Str).ToString <> zensyori_todoke_id _
+                Or BlankCheckValue(dr.Item("denno"), TypeS.Str).ToString <> zenDenno Then
+                    zensyori_todoke_id = BlankCheckValue(dr.Item("todoke_id"), TypeS.Str).ToString
+                    zenDenno = BlankCheckValue(dr.Item("denno"), TypeS.Str).ToString
+                    str = BlankCheckValue(dr.Item("todoke_id"), TypeS.Str).ToString
 
                     clst.stringLT(str, CurrentX + 4.2, CurrentY + yp, 11, 2, dftKosu)
-                    str = BlankCheckValue(dr.Item("todoke_name"), TypeS.Char).ToString
-                    Select Case BlankCheckValue(dr.Item("todoke_keisyo"), TypeS.Char)
+                    str = BlankCheckValue(dr.Item("todoke_name"), TypeS.Str).ToString
+                    Select Case BlankCheckValue(dr.Item("todoke_keisyo"), TypeS.Str)
                         Case "001"
                             str += " 様"
                         Case "002"
@@ -503,9 +503,9 @@ Public Class Cpt_GaldenexSantyoku_print
                 Try
                     ' For example, Denno 1234 and sort_no 5 print as "001234-005". A value that
                     ' does not convert prints nothing.
-                    str = Convert.ToInt64(BlankCheckValue(dr.Item("Denno"), TypeS.Char)).ToString("000000") _
+                    str = Convert.ToInt64(BlankCheckValue(dr.Item("Denno"), TypeS.Str)).ToString("000000") _
                            & "-" _
-                           & Convert.ToInt64(BlankCheckValue(dr.Item("sort_no"), TypeS.Char)).ToString("000")
+                           & Convert.ToInt64(BlankCheckValue(dr.Item("sort_no"), TypeS.Str)).ToString("000")
                 Catch ex As Exception
                     str = ""
                 End Try
@@ -513,16 +513,16 @@ Public Class Cpt_GaldenexSantyoku_print
                 clst.stringLT(str, CurrentX + 0.6, CurrentY + yp, 11, 1.8, dftKosu)
                 '日付
                 Try
-                    str = Convert.ToDateTime(BlankCheckValue(dr.Item("hasou_dt"), TypeS.Char).ToString).ToString("yy MMdd")
+                    str = Convert.ToDateTime(BlankCheckValue(dr.Item("hasou_dt"), TypeS.Str).ToString).ToString("yy MMdd")
                 Catch ex As Exception
                     str = ""
                 End Try
                 clst.stringLT(str, CurrentX + 2.6, CurrentY + yp, 11, 1.5, dftKosu)
                 '点数
-                str = BlankCheckValue(dr.Item("syohin_cd"), TypeS.Char).ToString
+                str = BlankCheckValue(dr.Item("syohin_cd"), TypeS.Str).ToString
                 clst.stringLT(str, CurrentX + 4.2, CurrentY + yp, 11, 2, dftKosu)
                 '項目
-                str = BlankCheckValue(dr.Item("syohin_name"), TypeS.Char).ToString
+                str = BlankCheckValue(dr.Item("syohin_name"), TypeS.Str).ToString
                 ' The discount row made in ue_query prints without the two-space indent that item
                 ' names get.
                 If str = "値引き" Then
@@ -533,7 +533,7 @@ Public Class Cpt_GaldenexSantyoku_print
                 End If
 
                 '回数
-                str = BlankCheckValue(dr.Item("suryo"), TypeS.Numb).ToString
+                str = BlankCheckValue(dr.Item("suryo"), TypeS.Num).ToString
                 ' Zero quantities, prices and amounts print as blank, so the discount row's empty
                 ' quantity and price leave no "0".
                 If str = "0" Then str = ""
@@ -542,7 +542,7 @@ Public Class Cpt_GaldenexSantyoku_print
 
                 '点数
                 Try
-                    str = Convert.ToInt64(BlankCheckValue(dr.Item("tanka"), TypeS.Numb)).ToString
+                    str = Convert.ToInt64(BlankCheckValue(dr.Item("tanka"), TypeS.Num)).ToString
                     If str = "0" Then str = ""
                     clst.stringRC(str, CurrentX + 12.5, CurrentY + yp, 2.2, dftKosu, 11)
                 Catch ex As Exception
@@ -551,7 +551,7 @@ Public Class Cpt_GaldenexSantyoku_print
 
 
                 '金額
-                str = BlankCheckValue(dr.Item("amount"), TypeS.Numb).ToString
+                str = BlankCheckValue(dr.Item("amount"), TypeS.Num).ToString
                 If str = "0" Then str = ""
                 clst.stringRC(str, CurrentX + 15.3, CurrentY + yp, 2.2, dftKosu, 11)
 

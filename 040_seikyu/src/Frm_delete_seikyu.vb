@@ -310,13 +310,13 @@ Public Class Frm_delete_seikyu
                         End If
 
                         '販売額
-                        model.SetValue(iListCount, 6, BlankCheckValue(_dr("uriage_amount"), TypeS.NumString))
+                        model.SetValue(iListCount, 6, BlankCheckValue(_dr("uriage_amount"), TypeS.Num))
                         '値引額
-                        model.SetValue(iListCount, 7, BlankCheckValue(_dr("nebiki_amount"), TypeS.NumString))
+                        model.SetValue(iListCount, 7, BlankCheckValue(_dr("nebiki_amount"), TypeS.Num))
                         '請求額
                         model.SetValue(iListCount, 8, CDec(_dr("uriage_amount")) - CDec(_dr("nebiki_amount")) + CDec(_dr("tax")))
                         '入金額
-                        model.SetValue(iListCount, 9, BlankCheckValue(_dr("nyukin_amount"), TypeS.NumString))
+                        model.SetValue(iListCount, 9, BlankCheckValue(_dr("nyukin_amount"), TypeS.Num))
                         '入金確定
                         If _dr("nyukin_kakutei_flg").ToString = "1" Then
                             model.SetValue(iListCount, 10, True)
@@ -332,7 +332,7 @@ Public Class Frm_delete_seikyu
                         '請求登録日
                         model.SetValue(iListCount, 13, _dr("seikyu_reg_dt"))
                         '値引き前請求金額
-                        model.SetValue(iListCount, 14, BlankCheckValue(_dr("nebikimae_amount"), TypeS.NumString))
+                        model.SetValue(iListCount, 14, BlankCheckValue(_dr("nebikimae_amount"), TypeS.Num))
 
                         iListCount += 1
                     End While

@@ -131,7 +131,7 @@ Partial Public Class Frm_entry_nyukin
                         End If
 
 
-                        nyukin_amount = cmn.cmnModule.BlankCheckValue(fps_list.Cells(i, EnumList.IntElementNo.nyukin_amount).Value, cmn.cmnModule.TypeS.Number)
+                        nyukin_amount = cmn.cmnModule.BlankCheckValue(fps_list.Cells(i, EnumList.IntElementNo.nyukin_amount).Value, cmn.cmnModule.TypeS.Num)
 
 
                         Sql = " Update t_seikyu Set nyukin_kakutei_flg = ?, nyukin_cd = ?, nyukin_dt = ?, nyukin_amount = ?, koshin_dt = ? "

@@ -168,8 +168,8 @@ Partial Public Class Frm_entry_nyukin
         For Each dsrow As DataRow In lds_seikyu_data.Tables(0).Rows
             liSeikyu_no = Convert.ToInt64(dsrow("seikyu_no"))
             ldt_seikyu_reg_dt = Convert.ToDateTime(dsrow("seikyu_reg_dt"))
-            ls_seikyu_nyukin_cd = BlankCheckValue(dsrow("nyukin_cd"), TypeS.TypeString)
-            ls_customer_name = BlankCheckValue(dsrow("customer_name"), TypeS.TypeString)
+            ls_seikyu_nyukin_cd = BlankCheckValue(dsrow("nyukin_cd"), TypeS.Str)
+            ls_customer_name = BlankCheckValue(dsrow("customer_name"), TypeS.Str)
             ' A NULL column gives an empty string, and in VB an empty string equals Nothing, so a
             ' missing date leaves ldt_nyukin_dt at its default.
             If dsrow("nyukin_dt").ToString = Nothing Then
@@ -177,8 +177,8 @@ Partial Public Class Frm_entry_nyukin
             Else
                 ldt_nyukin_dt = Convert.ToDateTime(dsrow("nyukin_dt"))
             End If
-            ldc_seikyuamount = Convert.ToDecimal(BlankCheckValue(dsrow("seikyu_amount"), TypeS.TypeDecimal))
-            ldc_nyukinamount = Convert.ToDecimal(BlankCheckValue(dsrow("nyukin_amount"), TypeS.TypeDecimal))
+            ldc_seikyuamount = Convert.ToDecimal(BlankCheckValue(dsrow("seikyu_amount"), TypeS.Num))
+            ldc_nyukinamount = Convert.ToDecimal(BlankCheckValue(dsrow("nyukin_amount"), TypeS.Num))
             If dsrow("nyukin_kakutei_flg").ToString <> Nothing Then
                 ls_nyukinflg = dsrow("nyukin_kakutei_flg").ToString
             End If

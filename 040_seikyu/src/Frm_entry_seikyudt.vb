@@ -244,16 +244,16 @@ Public Class Frm_entry_seikyudt
                         dtm.AddRows(i, 1)
 
                         If reader("seikyu_dt").ToString <> Nothing Then dtm.SetValue(i, 1, reader("seikyu_dt"))
-                        If BlankCheckValue(reader("Customer_name"), TypeS.type_string) <> "" Then dtm.SetValue(i, 3, BlankCheckValue(reader("Customer_name"), TypeS.type_string))
+                        If BlankCheckValue(reader("Customer_name"), TypeS.Str) <> "" Then dtm.SetValue(i, 3, BlankCheckValue(reader("Customer_name"), TypeS.Str))
                         ' The number is shown zero-padded, e.g. 42 → "000042". Column 11 keeps the
                         ' raw value for the update key.
                         dtm.SetValue(i, 4, CLng(reader("seikyu_no")).ToString("000000"))
-                        dtm.SetValue(i, 5, BlankCheckValue(reader("uriage_amount"), TypeS.type_int))
-                        dtm.SetValue(i, 6, BlankCheckValue(reader("nebiki_amount"), TypeS.type_int))
+                        dtm.SetValue(i, 5, BlankCheckValue(reader("uriage_amount"), TypeS.Num))
+                        dtm.SetValue(i, 6, BlankCheckValue(reader("nebiki_amount"), TypeS.Num))
                         ' Invoice amount = sales − discount, e.g. 10800 − 800 = 10000. Both inputs
                         ' come through isnull, so neither is NULL here.
                         dtm.SetValue(i, 7, CDec(reader("uriage_amount")) - CDec(reader("nebiki_amount")))
-                        dtm.SetValue(i, 8, BlankCheckValue(reader("nyukin_amount"), TypeS.type_int))
+                        dtm.SetValue(i, 8, BlankCheckValue(reader("nyukin_amount"), TypeS.Num))
                         If reader("nyukin_kakutei_flg").ToString = "1" Then
                             dtm.SetValue(i, 9, True)
                         Else

@@ -209,20 +209,20 @@ Partial Public Class Frm_modify_seikyu
                             End If
                             ' The name and biko fields are overwritten only when the new value is
                             ' non-blank. A blank value leaves whatever text the box already held.
-                            If BlankCheckValue(reader.Item("Customer_name"), TypeS.Lbl) <> "" Then
-                                lbl_seikyu_name.Text = BlankCheckValue(reader.Item("Customer_name"), TypeS.Lbl)
+                            If BlankCheckValue(reader.Item("Customer_name"), TypeS.Str) <> "" Then
+                                lbl_seikyu_name.Text = BlankCheckValue(reader.Item("Customer_name"), TypeS.Str)
                             End If
-                            If BlankCheckValue(reader.Item("biko1"), TypeS.Lbl) <> "" Then
-                                txt_biko1.Text = BlankCheckValue(reader.Item("biko1"), TypeS.Lbl)
+                            If BlankCheckValue(reader.Item("biko1"), TypeS.Str) <> "" Then
+                                txt_biko1.Text = BlankCheckValue(reader.Item("biko1"), TypeS.Str)
                             End If
-                            If BlankCheckValue(reader.Item("biko2"), TypeS.Lbl) <> "" Then
-                                txt_biko2.Text = BlankCheckValue(reader.Item("biko2"), TypeS.Lbl)
+                            If BlankCheckValue(reader.Item("biko2"), TypeS.Str) <> "" Then
+                                txt_biko2.Text = BlankCheckValue(reader.Item("biko2"), TypeS.Str)
                             End If
-                            If BlankCheckValue(reader.Item("biko3"), TypeS.Lbl) <> "" Then
-                                txt_biko3.Text = BlankCheckValue(reader.Item("biko3"), TypeS.Lbl)
+                            If BlankCheckValue(reader.Item("biko3"), TypeS.Str) <> "" Then
+                                txt_biko3.Text = BlankCheckValue(reader.Item("biko3"), TypeS.Str)
                             End If
-                            If BlankCheckValue(reader.Item("biko4"), TypeS.Lbl) <> "" Then
-                                txt_biko4.Text = BlankCheckValue(reader.Item("biko4"), TypeS.Lbl)
+                            If BlankCheckValue(reader.Item("biko4"), TypeS.Str) <> "" Then
+                                txt_biko4.Text = BlankCheckValue(reader.Item("biko4"), TypeS.Str)
                             End If
                             txt_nebiki.Text = BlankCheckValue(reader.Item("nebiki_amount"), TypeS.Num)
                             txt_nebiki.Select()
@@ -231,7 +231,7 @@ Partial Public Class Frm_modify_seikyu
                             ' This keeps a comma-free copy of the discount, e.g. "1,200" becomes
                             ' "1200".
                             is_nebiki = txt_nebiki.Text.Replace(",", "")
-                            seikyu_cd = BlankCheckValue(reader.Item("seikyu_cd"), TypeS.Lbl)
+                            seikyu_cd = BlankCheckValue(reader.Item("seikyu_cd"), TypeS.Str)
 
                             If reader.Item("tax_rates").ToString <> Nothing Then
                                 idc_taxrate = Convert.ToDecimal(BlankCheckValue(reader.Item("tax_rates"), TypeS.Num))
@@ -240,7 +240,7 @@ Partial Public Class Frm_modify_seikyu
                             End If
 
                             If reader.Item("tax_kbn").ToString <> Nothing Then
-                                is_taxkbn = BlankCheckValue(reader.Item("tax_kbn"), TypeS.Lbl) '設定された消費税計算区分をセット
+                                is_taxkbn = BlankCheckValue(reader.Item("tax_kbn"), TypeS.Str) '設定された消費税計算区分をセット
                             Else
                                 ' A missing tax_kbn falls back to "1". That hides the tax and
                                 ' total labels below.
@@ -251,7 +251,7 @@ Partial Public Class Frm_modify_seikyu
                             ' temp_seikyu's. A lookup by name returns the first, which is
                             ' Customer.hasusyori_kbn.
                             If reader.Item("hasusyori_kbn").ToString <> Nothing Then
-                                is_hasusyori = BlankCheckValue(reader.Item("hasusyori_kbn"), TypeS.Lbl) '設定された端数処理区分をセット
+                                is_hasusyori = BlankCheckValue(reader.Item("hasusyori_kbn"), TypeS.Str) '設定された端数処理区分をセット
                             Else
                                 is_hasusyori = "0"
                             End If
@@ -286,23 +286,23 @@ Partial Public Class Frm_modify_seikyu
                         ' 6 the name, 7 the price, 8 the quantity, 9 the amount and 10 shipping.
                         ' Column 11 is the slip number and 12 the status. Columns 13 to 17 hold
                         ' flags, and 18 to 27 hold the key values read back from each row.
-                        mdl.SetValue(readcnt, 0, BlankCheckValue(reader.Item(dtkbn), TypeS.Lbl))                       '発行日付
-                        mdl.SetValue(readcnt, 2, BlankCheckValue(reader.Item("todoke_name"), TypeS.Lbl))               '届先名
+                        mdl.SetValue(readcnt, 0, BlankCheckValue(reader.Item(dtkbn), TypeS.Str))                       '発行日付
+                        mdl.SetValue(readcnt, 2, BlankCheckValue(reader.Item("todoke_name"), TypeS.Str))               '届先名
                         fps_list.Cells(readcnt, 2).ColumnSpan = 2
                         fps_list.Cells(readcnt, 2).Locked = True
-                        mdl.SetValue(readcnt, 4, BlankCheckValue(reader.Item("syohin_cd"), TypeS.Lbl))                 '商品コード
-                        mdl.SetValue(readcnt, 6, BlankCheckValue(reader.Item("syohin_name"), TypeS.Lbl))               '商品名
-                        mdl.SetValue(readcnt, 7, BlankCheckValue(reader.Item("tanka"), TypeS.Lbl))                     '単価
-                        mdl.SetValue(readcnt, 8, BlankCheckValue(reader.Item("suryo"), TypeS.Lbl))                     '数量
+                        mdl.SetValue(readcnt, 4, BlankCheckValue(reader.Item("syohin_cd"), TypeS.Str))                 '商品コード
+                        mdl.SetValue(readcnt, 6, BlankCheckValue(reader.Item("syohin_name"), TypeS.Str))               '商品名
+                        mdl.SetValue(readcnt, 7, BlankCheckValue(reader.Item("tanka"), TypeS.Str))                     '単価
+                        mdl.SetValue(readcnt, 8, BlankCheckValue(reader.Item("suryo"), TypeS.Str))                     '数量
                         ' Rows from the second UNION part show no amount. Their amount cell is
                         ' merged with the shipping column and locked.
-                        If BlankCheckValue(reader.Item("union_no"), TypeS.Lbl).ToString = "2" Then '入金の場合
+                        If BlankCheckValue(reader.Item("union_no"), TypeS.Str).ToString = "2" Then '入金の場合
 
                             fps_list.Cells(readcnt, 9).ColumnSpan = 2
                             fps_list.Cells(readcnt, 9).Locked = True
                         Else
 
-                            mdl.SetValue(readcnt, 9, BlankCheckValue(reader.Item("amount"), TypeS.Lbl))                '金額
+                            mdl.SetValue(readcnt, 9, BlankCheckValue(reader.Item("amount"), TypeS.Str))                '金額
 
                             ' A span of 0 removes any merge left on this cell from earlier use.
                             fps_list.Cells(readcnt, 9).ColumnSpan = 0
@@ -312,10 +312,10 @@ Partial Public Class Frm_modify_seikyu
 
                         ' Only kbn "1" fills and opens the shipping cell. Kinds "2" and "3" lock
                         ' it. Any other kind leaves the cell's lock setting unchanged.
-                        Select Case BlankCheckValue(reader.Item("kbn"), TypeS.Lbl).ToString.Trim
+                        Select Case BlankCheckValue(reader.Item("kbn"), TypeS.Str).ToString.Trim
                             Case "1"
                                 fps_list.Cells(readcnt, 10).Locked = False
-                                mdl.SetValue(readcnt, 10, BlankCheckValue(reader.Item("soryo"), TypeS.Lbl))            '送料
+                                mdl.SetValue(readcnt, 10, BlankCheckValue(reader.Item("soryo"), TypeS.Str))            '送料
                             Case "2"
                                 fps_list.Cells(readcnt, 10).Locked = True
                             Case "3"
@@ -372,17 +372,17 @@ Partial Public Class Frm_modify_seikyu
                         If reader.Item("Denno").ToString <> Nothing Then
                             mdl.SetValue(readcnt, 18, reader.Item("Denno").ToString)
                         End If
-                        mdl.SetValue(readcnt, 19, BlankCheckValue(reader.Item("den_toroku_dt"), TypeS.Lbl))
-                        mdl.SetValue(readcnt, 20, BlankCheckValue(reader.Item("row_no"), TypeS.Lbl))
-                        mdl.SetValue(readcnt, 21, BlankCheckValue(reader.Item("seq"), TypeS.Lbl))
-                        mdl.SetValue(readcnt, 22, BlankCheckValue(reader.Item("kbn"), TypeS.Lbl).ToString.Trim)
-                        mdl.SetValue(readcnt, 23, BlankCheckValue(reader.Item("union_no"), TypeS.Lbl))
+                        mdl.SetValue(readcnt, 19, BlankCheckValue(reader.Item("den_toroku_dt"), TypeS.Str))
+                        mdl.SetValue(readcnt, 20, BlankCheckValue(reader.Item("row_no"), TypeS.Str))
+                        mdl.SetValue(readcnt, 21, BlankCheckValue(reader.Item("seq"), TypeS.Str))
+                        mdl.SetValue(readcnt, 22, BlankCheckValue(reader.Item("kbn"), TypeS.Str).ToString.Trim)
+                        mdl.SetValue(readcnt, 23, BlankCheckValue(reader.Item("union_no"), TypeS.Str))
                         mdl.SetValue(readcnt, 24, "0")
-                        mdl.SetValue(readcnt, 25, BlankCheckValue(reader.Item("todoke_id"), TypeS.Lbl))
-                        mdl.SetValue(readcnt, 26, BlankCheckValue(reader.Item("syo_flg"), TypeS.Lbl))
-                        mdl.SetValue(readcnt, 27, BlankCheckValue(reader.Item("seikyu_origin_kbn"), TypeS.Lbl))
+                        mdl.SetValue(readcnt, 25, BlankCheckValue(reader.Item("todoke_id"), TypeS.Str))
+                        mdl.SetValue(readcnt, 26, BlankCheckValue(reader.Item("syo_flg"), TypeS.Str))
+                        mdl.SetValue(readcnt, 27, BlankCheckValue(reader.Item("seikyu_origin_kbn"), TypeS.Str))
                         ' The product name can be edited only when syo_flg is "1".
-                        If BlankCheckValue(reader.Item("syo_flg"), TypeS.Lbl).ToString = "1" Then
+                        If BlankCheckValue(reader.Item("syo_flg"), TypeS.Str).ToString = "1" Then
 
                             fps_list.Cells(readcnt, 6).Locked = False
                         Else
@@ -397,7 +397,7 @@ Partial Public Class Frm_modify_seikyu
                             ' columns 0 to 3 are merged and locked, and shipping is locked. The
                             ' three trackers start as "", so the first row always opens a new
                             ' line.
-                            If BlankCheckValue(reader.Item("row_no"), TypeS.Lbl).ToString = row_no And reader.Item("Denno").ToString = Denno And den_toroku_dt = BlankCheckValue(reader.Item("den_toroku_dt"), TypeS.Lbl).ToString Then
+                            If BlankCheckValue(reader.Item("row_no"), TypeS.Str).ToString = row_no And reader.Item("Denno").ToString = Denno And den_toroku_dt = BlankCheckValue(reader.Item("den_toroku_dt"), TypeS.Str).ToString Then
                                 fps_list.Cells(readcnt, 0).ColumnSpan = 4
 
                                 fps_list.Cells(readcnt, 0).Locked = True
@@ -407,8 +407,8 @@ Partial Public Class Frm_modify_seikyu
                             Else
                                 fps_list.Cells(readcnt, 0).ColumnSpan = 0
                                 fps_list.Cells(readcnt, 0).Locked = False
-                                row_no = BlankCheckValue(reader.Item("row_no"), TypeS.Lbl).ToString
-                                den_toroku_dt = BlankCheckValue(reader.Item("den_toroku_dt"), TypeS.Lbl).ToString
+                                row_no = BlankCheckValue(reader.Item("row_no"), TypeS.Str).ToString
+                                den_toroku_dt = BlankCheckValue(reader.Item("den_toroku_dt"), TypeS.Str).ToString
                                 Denno = reader.Item("Denno").ToString
                             End If
                         Catch ex As Exception

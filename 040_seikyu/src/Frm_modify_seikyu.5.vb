@@ -271,7 +271,7 @@ Partial Public Class Frm_modify_seikyu
         Dim strbuydetail As New str_buydetail
         '送り先
         cls_cust = New cls_customer
-        If Not cls_cust.SearchKeyCustomer(BlankCheckValue(fps_list.Cells(row, 25).Value, TypeS.zero).ToString, gs_company, con, tx) Then
+        If Not cls_cust.SearchKeyCustomer(BlankCheckValue(fps_list.Cells(row, 25).Value, TypeS.Str).ToString, gs_company, con, tx) Then
             Return False
         End If
         strbuydetail.Customer_add1 = cls_cust.Cadd1
@@ -279,7 +279,7 @@ Partial Public Class Frm_modify_seikyu
         strbuydetail.Customer_add3 = cls_cust.Cadd3
         strbuydetail.Customer_email = cls_cust.Cemail
         strbuydetail.Customer_fax = cls_cust.Cfax
-        strbuydetail.Customer_id = BlankCheckValue(fps_list.Cells(row, 25).Value, TypeS.zero).ToString
+        strbuydetail.Customer_id = BlankCheckValue(fps_list.Cells(row, 25).Value, TypeS.Str).ToString
         strbuydetail.Customer_kana = cls_cust.Ckana
         strbuydetail.Customer_keitai = cls_cust.Ckeitai
         strbuydetail.Customer_name = cls_cust.Cname
@@ -294,20 +294,20 @@ Partial Public Class Frm_modify_seikyu
         strbuydetail.print_su_koguti = "0"
         strbuydetail.print_flg = "1"
         strbuydetail.print_dt = Date.Today.ToString("yyyy/MM/dd")
-        If BlankCheckValue(fps_list.Cells(row, 10).Value, TypeS.zero).ToString = "" Then
+        If BlankCheckValue(fps_list.Cells(row, 10).Value, TypeS.Str).ToString = "" Then
             strbuydetail.Soryo = "0"
         Else
-            strbuydetail.Soryo = BlankCheckValue(fps_list.Cells(row, 10).Value, TypeS.zero).ToString
+            strbuydetail.Soryo = BlankCheckValue(fps_list.Cells(row, 10).Value, TypeS.Str).ToString
         End If
-        strbuydetail.Soryo = BlankCheckValue(fps_list.Cells(row, 10).Value, TypeS.zero).ToString   '値引きは送料にブレンドしているため
-        strbuydetail.syo_flg1 = BlankCheckValue(fps_list.Cells(row, 26).Value, TypeS.zero).ToString
+        strbuydetail.Soryo = BlankCheckValue(fps_list.Cells(row, 10).Value, TypeS.Str).ToString   '値引きは送料にブレンドしているため
+        strbuydetail.syo_flg1 = BlankCheckValue(fps_list.Cells(row, 26).Value, TypeS.Str).ToString
         ' Column 9 becomes the product amount and column 10 becomes soryo, the same pair that
         ' UpdSeikyu sums.
-        strbuydetail.Syohin_amount1 = BlankCheckValue(fps_list.Cells(row, 9).Value, TypeS.zero).ToString
-        strbuydetail.syohin_id1 = BlankCheckValue(fps_list.Cells(row, 4).Value, TypeS.zero).ToString
-        strbuydetail.syohin_name1 = BlankCheckValue(fps_list.Cells(row, 6).Value, TypeS.zero).ToString
-        strbuydetail.Syohin_su1 = BlankCheckValue(fps_list.Cells(row, 8).Value, TypeS.zero).ToString
-        strbuydetail.Syohin_tanka1 = BlankCheckValue(fps_list.Cells(row, 7).Value, TypeS.zero).ToString
+        strbuydetail.Syohin_amount1 = BlankCheckValue(fps_list.Cells(row, 9).Value, TypeS.Str).ToString
+        strbuydetail.syohin_id1 = BlankCheckValue(fps_list.Cells(row, 4).Value, TypeS.Str).ToString
+        strbuydetail.syohin_name1 = BlankCheckValue(fps_list.Cells(row, 6).Value, TypeS.Str).ToString
+        strbuydetail.Syohin_su1 = BlankCheckValue(fps_list.Cells(row, 8).Value, TypeS.Str).ToString
+        strbuydetail.Syohin_tanka1 = BlankCheckValue(fps_list.Cells(row, 7).Value, TypeS.Str).ToString
         strbuydetail.syohin_id2 = ""
         strbuydetail.syohin_id3 = ""
         strbuydetail.coolsoryo = "0"
@@ -377,27 +377,27 @@ Partial Public Class Frm_modify_seikyu
         Dim Kbn As String = ""
         Dim seq As String = ""
         Dim Jyutyu_bi As String = ""
-        Denno = BlankCheckValue(fps_list.Cells(row, 18).Value, TypeS.zero).ToString
-        den_toroku_dt = BlankCheckValue(fps_list.Cells(row, 19).Value, TypeS.zero).ToString
-        row_no = BlankCheckValue(fps_list.Cells(row, 20).Value, TypeS.zero).ToString
+        Denno = BlankCheckValue(fps_list.Cells(row, 18).Value, TypeS.Str).ToString
+        den_toroku_dt = BlankCheckValue(fps_list.Cells(row, 19).Value, TypeS.Str).ToString
+        row_no = BlankCheckValue(fps_list.Cells(row, 20).Value, TypeS.Str).ToString
         company_cd = gs_company
-        Kbn = BlankCheckValue(fps_list.Cells(row, 22).Value, TypeS.zero).ToString.Trim
-        seq = BlankCheckValue(fps_list.Cells(row, 23).Value, TypeS.zero).ToString
-        Jyutyu_bi = BlankCheckValue(fps_list.Cells(row, 21).Value, TypeS.zero).ToString
+        Kbn = BlankCheckValue(fps_list.Cells(row, 22).Value, TypeS.Str).ToString.Trim
+        seq = BlankCheckValue(fps_list.Cells(row, 23).Value, TypeS.Str).ToString
+        Jyutyu_bi = BlankCheckValue(fps_list.Cells(row, 21).Value, TypeS.Str).ToString
         Dim wk_syousai_del_Sql As String = ""
-        Dim wk_soryo As String = BlankCheckValue(fps_list.Cells(row, 10).Value, TypeS.zero).ToString
-        Dim wk_syo_flg1 As String = BlankCheckValue(fps_list.Cells(row, 26).Value, TypeS.zero).ToString
-        Dim wk_syogai1 As String = BlankCheckValue(fps_list.Cells(row, 9).Value, TypeS.zero).ToString
-        Dim wk_syohin_id1 As String = BlankCheckValue(fps_list.Cells(row, 4).Value, TypeS.zero).ToString
-        Dim wk_syohin_name1 As String = BlankCheckValue(fps_list.Cells(row, 6).Value, TypeS.zero).ToString
-        Dim wk_syohin_su1 As String = BlankCheckValue(fps_list.Cells(row, 8).Value, TypeS.zero).ToString
-        Dim wk_syohin_tanka1 As String = BlankCheckValue(fps_list.Cells(row, 7).Value, TypeS.zero).ToString
+        Dim wk_soryo As String = BlankCheckValue(fps_list.Cells(row, 10).Value, TypeS.Str).ToString
+        Dim wk_syo_flg1 As String = BlankCheckValue(fps_list.Cells(row, 26).Value, TypeS.Str).ToString
+        Dim wk_syogai1 As String = BlankCheckValue(fps_list.Cells(row, 9).Value, TypeS.Str).ToString
+        Dim wk_syohin_id1 As String = BlankCheckValue(fps_list.Cells(row, 4).Value, TypeS.Str).ToString
+        Dim wk_syohin_name1 As String = BlankCheckValue(fps_list.Cells(row, 6).Value, TypeS.Str).ToString
+        Dim wk_syohin_su1 As String = BlankCheckValue(fps_list.Cells(row, 8).Value, TypeS.Str).ToString
+        Dim wk_syohin_tanka1 As String = BlankCheckValue(fps_list.Cells(row, 7).Value, TypeS.Str).ToString
         Dim wk_seikyu_o_dt As String = ""
         Dim tmpSyotaika, tmpTanka, tmpSoryo, tmpAmt As Decimal
         Try
             ' Column 0 is normalized to yyyy/MM/dd. Anything that does not convert becomes "" and
             ' is written as null below.
-            wk_seikyu_o_dt = Convert.ToDateTime(BlankCheckValue(fps_list.Cells(row, 0).Value, TypeS.zero).ToString).ToString("yyyy/MM/dd")
+            wk_seikyu_o_dt = Convert.ToDateTime(BlankCheckValue(fps_list.Cells(row, 0).Value, TypeS.Str).ToString).ToString("yyyy/MM/dd")
         Catch ex As Exception
             wk_seikyu_o_dt = ""
         End Try

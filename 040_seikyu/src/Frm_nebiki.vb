@@ -54,7 +54,7 @@ Public Class Frm_nebiki
         sg_seikyuuamout = 0
         For Each objrow As DataRow In ds_tax.Tables(0).Rows
             ' If the company has no row, this stays 0 and the discount becomes the whole amount.
-            sg_seikyuuamout = CType(BlankCheckValue(objrow.Item("tax"), TypeS.LNG), Long)
+            sg_seikyuuamout = CType(BlankCheckValue(objrow.Item("tax"), TypeS.Num), Long)
 
         Next
         ' il_seikyuamout is the pre-tax invoice amount and must be set before the dialog opens.
@@ -77,7 +77,7 @@ Public Class Frm_nebiki
 
         sg_seikyuuamout = 0
         For Each objrow As DataRow In ds_tax.Tables(0).Rows
-            sg_seikyuuamout = CType(BlankCheckValue(objrow.Item("tax"), TypeS.LNG), Long)
+            sg_seikyuuamout = CType(BlankCheckValue(objrow.Item("tax"), TypeS.Num), Long)
 
         Next
 

@@ -233,8 +233,8 @@ Public Class Frm_search_seikyu
                         ' Column 6 is amount plus tax, and amount already includes shipping. Goods
                         ' of 10000 and shipping of 500 at a rate of 0.1 give 10500 + 1050 = 11550.
                         ' Column 7 shows the shipping part alone.
-                        rtn.SetValue(i, 6, CDec(BlankCheckValue(reader("amount"), TypeS.decimal_3)) + CDec(BlankCheckValue(reader("tax"), TypeS.decimal_3)))
-                        rtn.SetValue(i, 7, BlankCheckValue(reader("soryo"), TypeS.decimal_3))
+                        rtn.SetValue(i, 6, CDec(BlankCheckValue(reader("amount"), TypeS.Num)) + CDec(BlankCheckValue(reader("tax"), TypeS.Num)))
+                        rtn.SetValue(i, 7, BlankCheckValue(reader("soryo"), TypeS.Num))
                         If BlankCheckValue(reader("Customer_zip")) <> "" Then rtn.SetValue(i, 8, BlankCheckValue(reader("Customer_zip")))
                         If BlankCheckValue(reader("Customer_add3")) <> "" Then rtn.SetValue(i, 9, BlankCheckValue(reader("Customer_add3")))
                         ' Column 10 shows seikyu_cd padded to six digits, e.g. 123 becomes

@@ -548,7 +548,7 @@ Partial Public Class Frm_seikyu_meisai
                     cb_modify_seikyu.Visible = False
                 Else
                     For Each dr As DataRow In ds_check_print.Tables(0).Rows
-                        If Not cmnModule.BlankCheckValue(dr.Item("seikyu_print_flg"), cmnModule.TypeS.S).ToString() = "2" Then
+                        If Not cmnModule.BlankCheckValue(dr.Item("seikyu_print_flg"), cmnModule.TypeS.Str).ToString() = "2" Then
                             cb_modify_seikyu.Visible = False
                         End If
                     Next

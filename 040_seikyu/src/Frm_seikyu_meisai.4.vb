@@ -113,7 +113,7 @@ Partial Public Class Frm_seikyu_meisai
 
                 ' If more than one row matches, the values of the last row remain.
                 For Each drData In tmpSeikyu.Tables(0).Rows
-                    idc_nebiki = BlankCheckValue(drData.Item("nebiki_amount"), TypeS.More)
+                    idc_nebiki = BlankCheckValue(drData.Item("nebiki_amount"), TypeS.Num)
                     If drData("seikyu_dt").ToString <> Nothing Then
                         idt_seikyu = drData.Item("seikyu_dt")
                     End If
@@ -130,7 +130,7 @@ Partial Public Class Frm_seikyu_meisai
                     Else
                         ib_nyukinflg = False
                     End If
-                    idc_taxrate = BlankCheckValue(drData.Item("tax_rates"), TypeS.More)
+                    idc_taxrate = BlankCheckValue(drData.Item("tax_rates"), TypeS.Num)
                 Next
 
                 '値引
@@ -596,8 +596,8 @@ Partial Public Class Frm_seikyu_meisai
         End If
 
         ' The box holds whole percent, stored as a fraction, for example "10" becomes 0.1.
-        If idc_taxrate <> CDec(BlankCheckValue(txt_tax_rates.Text, TypeS.More)) / 100 Then
-            idc_taxrate = CDec(BlankCheckValue(txt_tax_rates.Text, TypeS.More)) / 100
+        If idc_taxrate <> CDec(BlankCheckValue(txt_tax_rates.Text, TypeS.Num)) / 100 Then
+            idc_taxrate = CDec(BlankCheckValue(txt_tax_rates.Text, TypeS.Num)) / 100
             'DB格納
             UpdTempTaxRate()
             'プレビュー更新

@@ -420,10 +420,10 @@ Public Class Frm_seikyu_syokai
                         ' nyukin1 to nyukin4 hold the same value on every row, so the header
                         ' labels are read from the first row only.
                         If X = 0 Then
-                            fps_list.ColumnHeader.Cells(1, 7).Text = BlankCheckValue(objReader("nyukin1"), TypeS.TypeStr)
-                            fps_list.ColumnHeader.Cells(1, 8).Text = BlankCheckValue(objReader("nyukin2"), TypeS.TypeStr)
-                            fps_list.ColumnHeader.Cells(1, 9).Text = BlankCheckValue(objReader("nyukin3"), TypeS.TypeStr)
-                            fps_list.ColumnHeader.Cells(1, 10).Text = BlankCheckValue(objReader("nyukin4"), TypeS.TypeStr)
+                            fps_list.ColumnHeader.Cells(1, 7).Text = BlankCheckValue(objReader("nyukin1"), TypeS.Str)
+                            fps_list.ColumnHeader.Cells(1, 8).Text = BlankCheckValue(objReader("nyukin2"), TypeS.Str)
+                            fps_list.ColumnHeader.Cells(1, 9).Text = BlankCheckValue(objReader("nyukin3"), TypeS.Str)
+                            fps_list.ColumnHeader.Cells(1, 10).Text = BlankCheckValue(objReader("nyukin4"), TypeS.Str)
                         End If
                         ' The cell type set here also marks a row as printable. Every selection,
                         ' print and staging loop tests GetCellType(...).ToString() =
@@ -441,8 +441,8 @@ Public Class Frm_seikyu_syokai
                             fps_list.Cells(X, 0).Locked = False
                         End If
 
-                        If BlankCheckValue(objReader("Customer_name"), TypeS.TypeStr) <> "" Then
-                            datamodel.SetValue(X, 3, BlankCheckValue(objReader("Customer_name"), TypeS.TypeStr))
+                        If BlankCheckValue(objReader("Customer_name"), TypeS.Str) <> "" Then
+                            datamodel.SetValue(X, 3, BlankCheckValue(objReader("Customer_name"), TypeS.Str))
                         End If
                         ' The number is shown as six digits, so 123 becomes "000123". The raw
                         ' number is kept in hidden column 14 for lookups.
@@ -454,12 +454,12 @@ Public Class Frm_seikyu_syokai
                         End If
                         ' Column 6 shows the tax-included amount, e.g. 9500 + 950 = 10450. The tax
                         ' and the tax-excluded amount go to hidden columns 18 and 19.
-                        datamodel.SetValue(X, 6, Convert.ToDecimal(BlankCheckValue(objReader("seikyu_amount"), TypeS.TypeNum)) + Convert.ToDecimal(BlankCheckValue(objReader("tax"), TypeS.TypeNum)))
-                        datamodel.SetValue(X, 7, BlankCheckValue(objReader("nyukin_amount1"), TypeS.TypeNum))
-                        datamodel.SetValue(X, 8, BlankCheckValue(objReader("nyukin_amount2"), TypeS.TypeNum))
-                        datamodel.SetValue(X, 9, BlankCheckValue(objReader("nyukin_amount3"), TypeS.TypeNum))
-                        datamodel.SetValue(X, 10, BlankCheckValue(objReader("nyukin_amount4"), TypeS.TypeNum))
-                        datamodel.SetValue(X, 11, BlankCheckValue(objReader("nyukin_amount5"), TypeS.TypeNum))
+                        datamodel.SetValue(X, 6, Convert.ToDecimal(BlankCheckValue(objReader("seikyu_amount"), TypeS.Num)) + Convert.ToDecimal(BlankCheckValue(objReader("tax"), TypeS.Num)))
+                        datamodel.SetValue(X, 7, BlankCheckValue(objReader("nyukin_amount1"), TypeS.Num))
+                        datamodel.SetValue(X, 8, BlankCheckValue(objReader("nyukin_amount2"), TypeS.Num))
+                        datamodel.SetValue(X, 9, BlankCheckValue(objReader("nyukin_amount3"), TypeS.Num))
+                        datamodel.SetValue(X, 10, BlankCheckValue(objReader("nyukin_amount4"), TypeS.Num))
+                        datamodel.SetValue(X, 11, BlankCheckValue(objReader("nyukin_amount5"), TypeS.Num))
                         If objReader("nyukin_kakutei_flg").ToString() = "1" Then
                             datamodel.SetValue(X, 12, True)
                         Else
@@ -471,10 +471,10 @@ Public Class Frm_seikyu_syokai
 
                         datamodel.SetValue(X, 14, objReader("seikyu_no"))
                         datamodel.SetValue(X, 15, objReader("seikyu_reg_dt"))
-                        datamodel.SetValue(X, 16, BlankCheckValue(objReader("nebikimae_amount"), TypeS.TypeNum))
+                        datamodel.SetValue(X, 16, BlankCheckValue(objReader("nebikimae_amount"), TypeS.Num))
                         datamodel.SetValue(X, 17, objReader("company_name"))
-                        datamodel.SetValue(X, 18, BlankCheckValue(objReader("tax"), TypeS.TypeNum))
-                        datamodel.SetValue(X, 19, BlankCheckValue(objReader("seikyu_amount"), TypeS.TypeNum))
+                        datamodel.SetValue(X, 18, BlankCheckValue(objReader("tax"), TypeS.Num))
+                        datamodel.SetValue(X, 19, BlankCheckValue(objReader("seikyu_amount"), TypeS.Num))
                         X = X + 1
                     Loop
 

@@ -40,8 +40,8 @@ Partial Public Class Frm_company
 
         ' The rate is entered as a percent, and a blank field counts as zero. For example, 8
         ' becomes 0.08 and 10 becomes 0.1.
-        If (CDec(BlankCheckValue(txt_tax_rates.Text, TypeS.ReturnDecimal_Zero)) <> 0) Then
-            ClsGloval.gde_tax = CDec(BlankCheckValue(txt_tax_rates.Text, TypeS.ReturnDecimal_Zero)) / 100
+        If (CDec(BlankCheckValue(txt_tax_rates.Text, TypeS.Num)) <> 0) Then
+            ClsGloval.gde_tax = CDec(BlankCheckValue(txt_tax_rates.Text, TypeS.Num)) / 100
         Else
             ClsGloval.gde_tax = 0
         End If
@@ -354,8 +354,8 @@ Partial Public Class Frm_company
         Dim iRow As Integer = 0
         If (DsDenname.Tables(0).Rows.Count > 0) Then
             For Each dr As DataRow In DsDenname.Tables(0).Rows
-                ListDentype.Add(BlankCheckValue(dr("dentype"), TypeS.ReturnString))
-                Me.cbo_ini_dentype.Items.Add(BlankCheckValue(dr("denname"), TypeS.ReturnString))
+                ListDentype.Add(BlankCheckValue(dr("dentype"), TypeS.Str))
+                Me.cbo_ini_dentype.Items.Add(BlankCheckValue(dr("denname"), TypeS.Str))
             Next
             ' The default selection is set only when rows exist. With no rows the combo holds just
             ' the blank entry.
@@ -380,8 +380,8 @@ Partial Public Class Frm_company
         Dim iRow As Integer = 0
         If (DsNyukin.Tables(0).Rows.Count > 0) Then
             For Each dr As DataRow In DsNyukin.Tables(0).Rows
-                ListNyukin.Add(BlankCheckValue(dr("nyukin_cd"), TypeS.ReturnString))
-                Me.cbo_ini_nyukin.Items.Add(BlankCheckValue(dr("nyukin_name"), TypeS.ReturnString))
+                ListNyukin.Add(BlankCheckValue(dr("nyukin_cd"), TypeS.Str))
+                Me.cbo_ini_nyukin.Items.Add(BlankCheckValue(dr("nyukin_name"), TypeS.Str))
             Next
             Me.cbo_ini_nyukin.SelectedIndex = 0
         End If

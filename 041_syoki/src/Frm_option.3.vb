@@ -53,7 +53,7 @@ Partial Public Class Frm_option
             GetIniFile("SELECTCOLOR", "COLOR", path)
             ' "default" or a blank value keeps the system background colour. Anything else is read
             ' as an HTML colour such as "#FF0000" or "Red".
-            If path = "default" Or cmn.cmnModule.BlankCheckValue(path, cmn.cmnModule.TypeS.q).ToString.Trim = "" Then
+            If path = "default" Or cmn.cmnModule.BlankCheckValue(path, cmn.cmnModule.TypeS.Str).ToString.Trim = "" Then
                 CheckBox1.Checked = True
                 cb_color.BackColor = System.Windows.Forms.Control.DefaultBackColor
             Else

@@ -90,10 +90,10 @@ Partial Public Class Frm_company
             Exit Sub
         End Try
         '消費税率
-        If Not CDec(cmnModule.BlankCheckValue(txt_tax_rates.Text, cmnModule.TypeS.EnmNumber)) = 0 Then
+        If Not CDec(cmnModule.BlankCheckValue(txt_tax_rates.Text, cmnModule.TypeS.Num)) = 0 Then
             ' The screen takes a percentage and the table stores a fraction, e.g. 8 becomes 0.08.
             ' When the value is 0, tax_rates keeps its default of 0.
-            tax_rates = CDec(cmnModule.BlankCheckValue(txt_tax_rates.Text, cmnModule.TypeS.EnmNumber)) / 100
+            tax_rates = CDec(cmnModule.BlankCheckValue(txt_tax_rates.Text, cmnModule.TypeS.Num)) / 100
         End If
 
         If rb_outtax.Checked = True Then
@@ -478,22 +478,22 @@ Partial Public Class Frm_company
                 txt_compny_cd.Text = dr.Item("company_cd").ToString
                 txt_compny_cd.Enabled = False
                 '会社名
-                txt_company_name.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_name"), cmnModule.TypeS.EnmString))
+                txt_company_name.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_name"), cmnModule.TypeS.Str))
                 '代表者名
-                txt_daihyo_name.Text = CStr(cmnModule.BlankCheckValue(dr.Item("daihyo_name"), cmnModule.TypeS.EnmString))
+                txt_daihyo_name.Text = CStr(cmnModule.BlankCheckValue(dr.Item("daihyo_name"), cmnModule.TypeS.Str))
                 '郵便番号
-                txt_company_zip.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_zip"), cmnModule.TypeS.EnmString))
+                txt_company_zip.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_zip"), cmnModule.TypeS.Str))
                 txt_company_zip.Select()
                 '住所_1
-                txt_company_add1.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_add1"), cmnModule.TypeS.EnmString))
+                txt_company_add1.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_add1"), cmnModule.TypeS.Str))
                 '住所_2
-                txt_company_add2.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_add2"), cmnModule.TypeS.EnmString))
+                txt_company_add2.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_add2"), cmnModule.TypeS.Str))
                 '電話番号
-                txt_company_tel.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_tel"), cmnModule.TypeS.EnmString))
+                txt_company_tel.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_tel"), cmnModule.TypeS.Str))
                 'FAX番号
-                txt_company_fax.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_fax"), cmnModule.TypeS.EnmString))
+                txt_company_fax.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_fax"), cmnModule.TypeS.Str))
                 'E-mail
-                txt_company_email.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_email"), cmnModule.TypeS.EnmString))
+                txt_company_email.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_email"), cmnModule.TypeS.Str))
                 ' DBNull.ToString returns "", and "" compared with Nothing is True, so a null
                 ' column leaves the fiscal-month field as it was.
                 If dr.Item("season_dt").ToString <> Nothing Then
@@ -530,12 +530,12 @@ Partial Public Class Frm_company
                     ' A null rounding code selects the first entry.
                     cbo_hasusyori_kbn.SelectedIndex = 0
                 Else
-                    cbo_hasusyori_kbn.SelectedValue = cmnModule.BlankCheckValue(dr.Item("hasusyori_kbn"), cmnModule.TypeS.EnmString)
+                    cbo_hasusyori_kbn.SelectedValue = cmnModule.BlankCheckValue(dr.Item("hasusyori_kbn"), cmnModule.TypeS.Str)
                 End If
                 'lcd
-                txt_lcd.Text = CStr(cmnModule.BlankCheckValue(dr.Item("lcd"), cmnModule.TypeS.EnmString))
+                txt_lcd.Text = CStr(cmnModule.BlankCheckValue(dr.Item("lcd"), cmnModule.TypeS.Str))
                 'rcd
-                txt_rcd.Text = CStr(cmnModule.BlankCheckValue(dr.Item("rcd"), cmnModule.TypeS.EnmString))
+                txt_rcd.Text = CStr(cmnModule.BlankCheckValue(dr.Item("rcd"), cmnModule.TypeS.Str))
                 '銀行１
                 If dr.Item("company_bank_flg").ToString = Nothing Then
                     cbx_company_bank_flg.SelectedIndex = 0
@@ -548,13 +548,13 @@ Partial Public Class Frm_company
                 ' This keeps the form-level flag in step with the loaded selection.
                 bank_flg1 = cbx_company_bank_flg.SelectedIndex
                 ' 銀行名
-                txt_company_bank.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_bank"), cmnModule.TypeS.EnmString))
+                txt_company_bank.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_bank"), cmnModule.TypeS.Str))
                 '支店名
-                txt_company_bank_branch.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_bank_branch"), cmnModule.TypeS.EnmString))
+                txt_company_bank_branch.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_bank_branch"), cmnModule.TypeS.Str))
                 '口座名義_1
-                txt_company_bankaccount_name.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_bankaccount_name"), cmnModule.TypeS.EnmString))
+                txt_company_bankaccount_name.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_bankaccount_name"), cmnModule.TypeS.Str))
                 '口座番号_1
-                txt_company_bankaccount_no.Text = Trim(CStr(cmnModule.BlankCheckValue(dr.Item("company_bankaccount_no"), cmnModule.TypeS.EnmString)))
+                txt_company_bankaccount_no.Text = Trim(CStr(cmnModule.BlankCheckValue(dr.Item("company_bankaccount_no"), cmnModule.TypeS.Str)))
                 '銀行2
                 If dr.Item("company_bank_flg2").ToString = Nothing Then
                     cbx_company_bank_flg2.SelectedIndex = 0
@@ -563,13 +563,13 @@ Partial Public Class Frm_company
                 End If
                 bank_flg2 = cbx_company_bank_flg2.SelectedIndex
                 '銀行2銀行名
-                txt_company_bank2.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_bank2"), cmnModule.TypeS.EnmString))
+                txt_company_bank2.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_bank2"), cmnModule.TypeS.Str))
                 '銀行2支店名
-                txt_company_bank_branch2.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_bank_branch2"), cmnModule.TypeS.EnmString))
+                txt_company_bank_branch2.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_bank_branch2"), cmnModule.TypeS.Str))
                 '銀行2口座名義
-                txt_company_bankaccount_name2.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_bankaccount_name2"), cmnModule.TypeS.EnmString))
+                txt_company_bankaccount_name2.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_bankaccount_name2"), cmnModule.TypeS.Str))
                 '銀行2口座番号
-                txt_company_bankaccount_no2.Text = Trim(CStr(cmnModule.BlankCheckValue(dr.Item("company_bankaccount_no2"), cmnModule.TypeS.EnmString)))
+                txt_company_bankaccount_no2.Text = Trim(CStr(cmnModule.BlankCheckValue(dr.Item("company_bankaccount_no2"), cmnModule.TypeS.Str)))
                 '郵便1
                 If dr.Item("company_yubinaccount_flg").ToString = Nothing Then
                     cbx_company_yubinaccount_flg.SelectedIndex = 0
@@ -578,9 +578,9 @@ Partial Public Class Frm_company
                 End If
                 yubin_flg1 = cbx_company_yubinaccount_flg.SelectedIndex
                 ' 郵便口座名義_1
-                txt_company_yubinaccount_name.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_yubinaccount_name"), cmnModule.TypeS.EnmString))
+                txt_company_yubinaccount_name.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_yubinaccount_name"), cmnModule.TypeS.Str))
                 ' 郵便口座番号_1
-                txt_company_yubinaccount_no.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_yubinaccount_no"), cmnModule.TypeS.EnmString))
+                txt_company_yubinaccount_no.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_yubinaccount_no"), cmnModule.TypeS.Str))
                 '郵便2
                 If dr.Item("company_yubinaccount_flg2").ToString = Nothing Then
                     cbx_company_yubinaccount_flg2.SelectedIndex = 0
@@ -589,9 +589,9 @@ Partial Public Class Frm_company
                 End If
                 yubin_flg2 = cbx_company_yubinaccount_flg2.SelectedIndex
                 '郵便口座名義_2
-                txt_company_yubinaccount_name2.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_yubinaccount_name2"), cmnModule.TypeS.EnmString))
+                txt_company_yubinaccount_name2.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_yubinaccount_name2"), cmnModule.TypeS.Str))
                 '郵便口座番号_2
-                txt_company_yubinaccount_no2.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_yubinaccount_no2"), cmnModule.TypeS.EnmString))
+                txt_company_yubinaccount_no2.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_yubinaccount_no2"), cmnModule.TypeS.Str))
 
                 '入力伝票タイプ
                 If dr.Item("ini_dentype").ToString <> Nothing Then

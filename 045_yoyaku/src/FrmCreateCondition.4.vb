@@ -436,7 +436,7 @@ Partial Public Class FrmCreateCondition
                         ' Syohin_amount1 and "0" in Syohin_tanka1. The product is stored back in a
                         ' Long, so a fractional result is rounded to a whole number.
                         If rb_period.Checked = True Then
-                            il_kumiawase_amount = il_kumiawase_amount * CDec(BlankCheckValue(rowT("syohin_su1"), TypeS.def))
+                            il_kumiawase_amount = il_kumiawase_amount * CDec(BlankCheckValue(rowT("syohin_su1"), TypeS.Num))
                             in_str_buydetail.Syohin_amount1 = il_kumiawase_amount.ToString
                             in_str_buydetail.Syohin_tanka1 = "0"
                         End If
@@ -456,7 +456,7 @@ Partial Public Class FrmCreateCondition
                             Return False
                         End If
                         If rb_period.Checked = True Then
-                            il_kumiawase_amount = il_kumiawase_amount * CDec(BlankCheckValue(rowT("syohin_su2"), TypeS.def))
+                            il_kumiawase_amount = il_kumiawase_amount * CDec(BlankCheckValue(rowT("syohin_su2"), TypeS.Num))
                             in_str_buydetail.Syohin_amount2 = il_kumiawase_amount.ToString
                             in_str_buydetail.Syohin_tanka2 = "0"
                         End If
@@ -476,7 +476,7 @@ Partial Public Class FrmCreateCondition
                             Return False
                         End If
                         If rb_period.Checked = True Then
-                            il_kumiawase_amount = il_kumiawase_amount * CDec(BlankCheckValue(rowT("syohin_su3"), TypeS.def))
+                            il_kumiawase_amount = il_kumiawase_amount * CDec(BlankCheckValue(rowT("syohin_su3"), TypeS.Num))
                             in_str_buydetail.Syohin_amount3 = il_kumiawase_amount.ToString
                             in_str_buydetail.Syohin_tanka3 = "0"
                         End If

@@ -52,7 +52,7 @@ Partial Public Class FrmCreateCondition
             ListSyohin.Add(dr("syohin_cd").ToString)
             ListSyohinTanka.Add(CLng(Val(dr("tanka").ToString)))
             For Each cmb As ComboBox In cmbs
-                cmb.Items.Add(BlankCheckValue(dr("serchcd"), TypeS.TypeS).ToString.PadRight(5) & ":" & BlankCheckValue(dr("syohin_name"), TypeS.TypeS).ToString)
+                cmb.Items.Add(BlankCheckValue(dr("serchcd"), TypeS.Str).ToString.PadRight(5) & ":" & BlankCheckValue(dr("syohin_name"), TypeS.Str).ToString)
             Next
         Next
     End Sub
@@ -69,7 +69,7 @@ Partial Public Class FrmCreateCondition
         End If
         For Each dr As DataRow In ds.Tables(0).Rows
             ListDentype.Add(dr("dentype").ToString)
-            cmb_dentype.Items.Add(BlankCheckValue(dr("denname"), TypeS.TypeS))
+            cmb_dentype.Items.Add(BlankCheckValue(dr("denname"), TypeS.Str))
         Next
         If ListDentype.IndexOf(ClsGloval.gs_inidenpyo) >= 0 Then
             ini_dentype = ListDentype.IndexOf(ClsGloval.gs_inidenpyo)
@@ -147,7 +147,7 @@ Partial Public Class FrmCreateCondition
                 flgs(i) = CLng(lc_syohin.syoflg).ToString
                 kumis(i) = CLng(lc_syohin.kumiawase_flg).ToString
                 ld_juryo += lc_syohin.SyohinJuryo * su(i)
-                If i = 0 Then ls_group = BlankCheckValue(lc_syohin.SoryoGroup, TypeS.TypeS).ToString
+                If i = 0 Then ls_group = BlankCheckValue(lc_syohin.SoryoGroup, TypeS.Str).ToString
             End If
             lc_syohin.Dispose()
         Next
@@ -391,14 +391,14 @@ Partial Public Class FrmCreateCondition
     Private Sub AddcustomerIrai(ByVal CustInfo As List(Of StrCustomer))
         If CustInfo.Count <= 0 Then Exit Sub
         lbl_irai_id.Text = CustInfo(0).Customer_id.ToString
-        lbl_irai_name.Text = BlankCheckValue(CustInfo(0).Customer_name, TypeS.TypeS)
+        lbl_irai_name.Text = BlankCheckValue(CustInfo(0).Customer_name, TypeS.Str)
         rb_irai_sitei.Checked = True
     End Sub
 
     Private Sub Addcustomer_Seikyu(ByVal CustInfo As List(Of StrCustomer))
         If CustInfo.Count <= 0 Then Exit Sub
         lbl_seikyu_id.Text = CustInfo(0).Customer_id.ToString
-        lbl_seikyu_name.Text = BlankCheckValue(CustInfo(0).Customer_name, TypeS.TypeS)
+        lbl_seikyu_name.Text = BlankCheckValue(CustInfo(0).Customer_name, TypeS.Str)
         rb_seikyu_sitei.Checked = True
     End Sub
 

@@ -71,12 +71,12 @@ Partial Public Class FrmHassouYotei
                         End If
 
                         '顧客
-                        dm.SetValue(index, 9, BlankCheckValue(dr("Customer_name"), TypeS.String))
-                        dm.SetValue(index, 10, BlankCheckValue(dr("Customer_add1"), TypeS.String))
+                        dm.SetValue(index, 9, BlankCheckValue(dr("Customer_name"), TypeS.Str))
+                        dm.SetValue(index, 10, BlankCheckValue(dr("Customer_add1"), TypeS.Str))
 
                         'to先
-                        dm.SetValue(index, 11, BlankCheckValue(dr("todoke_name"), TypeS.String))
-                        dm.SetValue(index, 12, BlankCheckValue(dr("todoke_add1"), TypeS.String))
+                        dm.SetValue(index, 11, BlankCheckValue(dr("todoke_name"), TypeS.Str))
+                        dm.SetValue(index, 12, BlankCheckValue(dr("todoke_add1"), TypeS.Str))
 
                         Dim bc As New FarPoint.Win.Spread.CellType.ButtonCellType()
                         bc.Text = "色選択"
@@ -112,7 +112,7 @@ Partial Public Class FrmHassouYotei
                         fps_list.Cells(index, 11).CellType = str_TanNouhinPer
                         fps_list.Cells(index, 11).Locked = True
 
-                        dm.SetValue(index, 13, BlankCheckValue(dr("biko"), TypeS.String))
+                        dm.SetValue(index, 13, BlankCheckValue(dr("biko"), TypeS.Str))
 
                         ' When yotei_dt is empty, the cell is left unset instead of holding an
                         ' empty value.
@@ -161,13 +161,13 @@ Partial Public Class FrmHassouYotei
                         cbo.ItemData = SyohinList.ToArray()
                         fps_list.Cells(index, 14).CellType = cbo
 
-                        dm.SetValue(index, 14, BlankCheckValue(dr("syohin_id1"), TypeS.String))
-                        dm.SetValue(index, 15, BlankCheckValue(dr("Syohin_su1"), TypeS.Integer))
+                        dm.SetValue(index, 14, BlankCheckValue(dr("syohin_id1"), TypeS.Str))
+                        dm.SetValue(index, 15, BlankCheckValue(dr("Syohin_su1"), TypeS.Num))
 
                         ' Columns 29 to 34 keep a second copy of the loaded product ids and
                         ' quantities. They are separate from the editable columns 14 to 19.
-                        dm.SetValue(index, 29, BlankCheckValue(dr("syohin_id1"), TypeS.String))
-                        dm.SetValue(index, 30, BlankCheckValue(dr("Syohin_su1"), TypeS.Integer))
+                        dm.SetValue(index, 29, BlankCheckValue(dr("syohin_id1"), TypeS.Str))
+                        dm.SetValue(index, 30, BlankCheckValue(dr("Syohin_su1"), TypeS.Num))
 
 
                         Dim cbo2 As New FarPoint.Win.Spread.CellType.ComboBoxCellType
@@ -177,11 +177,11 @@ Partial Public Class FrmHassouYotei
                         cbo2.ItemData = SyohinList.ToArray()
                         fps_list.Cells(index, 16).CellType = cbo2
 
-                        dm.SetValue(index, 16, BlankCheckValue(dr("syohin_id2"), TypeS.String))
-                        dm.SetValue(index, 17, BlankCheckValue(dr("syohin_su2"), TypeS.Integer))
+                        dm.SetValue(index, 16, BlankCheckValue(dr("syohin_id2"), TypeS.Str))
+                        dm.SetValue(index, 17, BlankCheckValue(dr("syohin_su2"), TypeS.Num))
 
-                        dm.SetValue(index, 31, BlankCheckValue(dr("syohin_id2"), TypeS.String))
-                        dm.SetValue(index, 32, BlankCheckValue(dr("syohin_su2"), TypeS.Integer))
+                        dm.SetValue(index, 31, BlankCheckValue(dr("syohin_id2"), TypeS.Str))
+                        dm.SetValue(index, 32, BlankCheckValue(dr("syohin_su2"), TypeS.Num))
 
                         Dim cbo3 As New FarPoint.Win.Spread.CellType.ComboBoxCellType
 
@@ -190,14 +190,14 @@ Partial Public Class FrmHassouYotei
                         cbo3.ItemData = SyohinList.ToArray()
                         fps_list.Cells(index, 18).CellType = cbo3
 
-                        dm.SetValue(index, 18, BlankCheckValue(dr("syohin_id3"), TypeS.String))
-                        dm.SetValue(index, 19, BlankCheckValue(dr("syohin_su3"), TypeS.Integer))
+                        dm.SetValue(index, 18, BlankCheckValue(dr("syohin_id3"), TypeS.Str))
+                        dm.SetValue(index, 19, BlankCheckValue(dr("syohin_su3"), TypeS.Num))
 
-                        dm.SetValue(index, 33, BlankCheckValue(dr("syohin_id3"), TypeS.String))
-                        dm.SetValue(index, 34, BlankCheckValue(dr("syohin_su3"), TypeS.Integer))
+                        dm.SetValue(index, 33, BlankCheckValue(dr("syohin_id3"), TypeS.Str))
+                        dm.SetValue(index, 34, BlankCheckValue(dr("syohin_su3"), TypeS.Num))
 
 
-                        dm.SetValue(index, 20, BlankCheckValue(dr("tekiyo_cd"), TypeS.String))
+                        dm.SetValue(index, 20, BlankCheckValue(dr("tekiyo_cd"), TypeS.Str))
 
                         dm.SetValue(index, 21, dr("Denno"))
                         dm.SetValue(index, 22, dr("den_toroku_dt"))
@@ -212,8 +212,8 @@ Partial Public Class FrmHassouYotei
                         End If
                         dm.SetValue(index, 28, dr("dentype"))
 
-                        dm.SetValue(index, 35, BlankCheckValue(dr("kibo_biko"), TypeS.String))
-                        dm.SetValue(index, 36, BlankCheckValue(dr("jikan_biko"), TypeS.String))
+                        dm.SetValue(index, 35, BlankCheckValue(dr("kibo_biko"), TypeS.Str))
+                        dm.SetValue(index, 36, BlankCheckValue(dr("jikan_biko"), TypeS.Str))
 
 
                         Dim kibojikanCBT2 As New FarPoint.Win.Spread.CellType.ButtonCellType()
@@ -223,7 +223,7 @@ Partial Public Class FrmHassouYotei
 
                         ' The button is highlighted when a note exists in kibo_biko, which is also
                         ' stored in column 35.
-                        If BlankCheckValue(dr("kibo_biko"), TypeS.String) <> "" Then
+                        If BlankCheckValue(dr("kibo_biko"), TypeS.Str) <> "" Then
                             kibojikanCBT2.ButtonColor = Color.RoyalBlue
                             kibojikanCBT2.TextColor = Color.White
                         End If
@@ -239,7 +239,7 @@ Partial Public Class FrmHassouYotei
 
                         ' The button is highlighted when a note exists in jikan_biko, which is
                         ' also stored in column 36.
-                        If BlankCheckValue(dr("jikan_biko"), TypeS.String) <> "" Then
+                        If BlankCheckValue(dr("jikan_biko"), TypeS.Str) <> "" Then
                             CBT2.ButtonColor = Color.RoyalBlue
                             CBT2.TextColor = Color.White
                         End If

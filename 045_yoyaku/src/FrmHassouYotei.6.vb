@@ -474,7 +474,7 @@ Partial Public Class FrmHassouYotei
         Dim Clssyo As New cls.Cls_syohin
         li_jyuryo = 0
         ls_itemcd = CStr(fps_list.Cells(row, 14).Value)
-        ldc_suryo = cmn.cmnModule.BlankCheckValue(fps_list.Cells(row, 15).Value, cmn.cmnModule.TypeS.Suu)
+        ldc_suryo = cmn.cmnModule.BlankCheckValue(fps_list.Cells(row, 15).Value, cmn.cmnModule.TypeS.Num)
         If Clssyo.SearchKeySyohin(ls_itemcd, GlovalValiable.ClsGloval.gs_company, Nothing, Nothing) = True Then
             ' The shipping group comes only from the column 14 item, and is read before the next
             ' SearchKeySyohin call on the same object. If that item is not found, the group is "".
@@ -490,7 +490,7 @@ Partial Public Class FrmHassouYotei
 
 
         ls_itemcd = CStr(fps_list.Cells(row, 16).Value)
-        ldc_suryo = cmn.cmnModule.BlankCheckValue(fps_list.Cells(row, 17).Value, cmn.cmnModule.TypeS.Suu)
+        ldc_suryo = cmn.cmnModule.BlankCheckValue(fps_list.Cells(row, 17).Value, cmn.cmnModule.TypeS.Num)
         If Clssyo.SearchKeySyohin(ls_itemcd, GlovalValiable.ClsGloval.gs_company, Nothing, Nothing) = True Then
 
             ldc_jyuryo = Clssyo.SyohinJuryo
@@ -502,7 +502,7 @@ Partial Public Class FrmHassouYotei
 
 
         ls_itemcd = CStr(fps_list.Cells(row, 18).Value)
-        ldc_suryo = cmn.cmnModule.BlankCheckValue(fps_list.Cells(row, 19).Value, cmn.cmnModule.TypeS.Suu)
+        ldc_suryo = cmn.cmnModule.BlankCheckValue(fps_list.Cells(row, 19).Value, cmn.cmnModule.TypeS.Num)
         If Clssyo.SearchKeySyohin(ls_itemcd, GlovalValiable.ClsGloval.gs_company, Nothing, Nothing) = True Then
 
             ldc_jyuryo = Clssyo.SyohinJuryo
@@ -517,8 +517,8 @@ Partial Public Class FrmHassouYotei
             ' Lead days and morning days are negated so AddDays moves the slip date earlier than
             ' the delivery date. With 3 lead days the slip date becomes the delivery date minus 3
             ' days.
-            li_nissu = cmn.cmnModule.BlankCheckValue(Clssyo.SyoyoNissu, cmn.cmnModule.TypeS.Patam) * -1
-            li_gozen = cmn.cmnModule.BlankCheckValue(Clssyo.GozenNissu, cmn.cmnModule.TypeS.Patam) * -1
+            li_nissu = cmn.cmnModule.BlankCheckValue(Clssyo.SyoyoNissu, cmn.cmnModule.TypeS.Num) * -1
+            li_gozen = cmn.cmnModule.BlankCheckValue(Clssyo.GozenNissu, cmn.cmnModule.TypeS.Num) * -1
         Else
             li_nissu = 0
             li_gozen = 0
@@ -526,7 +526,7 @@ Partial Public Class FrmHassouYotei
 
         ll_count = 0
         Try
-            ll_count = cmn.cmnModule.BlankCheckValue(fps_list.Cells(row, 6).Value, cmn.cmnModule.TypeS.Paln)
+            ll_count = cmn.cmnModule.BlankCheckValue(fps_list.Cells(row, 6).Value, cmn.cmnModule.TypeS.Num)
         Catch ex As Exception
             ll_count = 0
         End Try

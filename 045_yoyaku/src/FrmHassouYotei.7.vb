@@ -277,8 +277,8 @@ Partial Public Class FrmHassouYotei
 
         If dt.Tables(0).Rows.Count > 0 Then
             For Each dr As DataRow In dt.Tables(0).Rows
-                TekiyoList.Add(cmn.cmnModule.BlankCheckValue(dr("tekiyo_cd"), cmn.cmnModule.TypeS.Null).ToString())
-                Me.cbo_tekiyo.Items.Add(cmn.cmnModule.BlankCheckValue(dr("tekiyo_name"), cmn.cmnModule.TypeS.Null))
+                TekiyoList.Add(cmn.cmnModule.BlankCheckValue(dr("tekiyo_cd"), cmn.cmnModule.TypeS.Str).ToString())
+                Me.cbo_tekiyo.Items.Add(cmn.cmnModule.BlankCheckValue(dr("tekiyo_name"), cmn.cmnModule.TypeS.Str))
             Next
 
             Me.cbo_tekiyo.SelectedIndex = 0
@@ -309,8 +309,8 @@ Partial Public Class FrmHassouYotei
 
         If dt.Tables(0).Rows.Count > 0 Then
             For Each dr As DataRow In dt.Tables(0).Rows
-                DentypeList.Add(cmn.cmnModule.BlankCheckValue(dr("dentype"), cmn.cmnModule.TypeS.Null).ToString())
-                Me.cbo_dentype.Items.Add(cmn.cmnModule.BlankCheckValue(dr("denname"), cmn.cmnModule.TypeS.Null))
+                DentypeList.Add(cmn.cmnModule.BlankCheckValue(dr("dentype"), cmn.cmnModule.TypeS.Str).ToString())
+                Me.cbo_dentype.Items.Add(cmn.cmnModule.BlankCheckValue(dr("denname"), cmn.cmnModule.TypeS.Str))
             Next
 
             Me.cbo_dentype.SelectedIndex = 0
@@ -344,16 +344,16 @@ Partial Public Class FrmHassouYotei
 
         If dt.Tables(0).Rows.Count > 0 Then
             For Each dr As DataRow In dt.Tables(0).Rows
-                Me.SyohinList.Add(cmn.cmnModule.BlankCheckValue(dr("syohin_cd"), cmn.cmnModule.TypeS.Null).ToString())
+                Me.SyohinList.Add(cmn.cmnModule.BlankCheckValue(dr("syohin_cd"), cmn.cmnModule.TypeS.Str).ToString())
 
                 ' serchcd is padded to 5 characters so the names line up. For example, "AB"
                 ' becomes "AB   :name". SyohinNameList holds the same text as the combo at the
                 ' same index.
-                Me.cmb_syohin.Items.Add(cmn.cmnModule.BlankCheckValue(dr("serchcd"), cmn.cmnModule.TypeS.Null).ToString().PadRight(5) & ":" &
-                    cmn.cmnModule.BlankCheckValue(dr("syohin_name"), cmn.cmnModule.TypeS.Null).ToString())
+                Me.cmb_syohin.Items.Add(cmn.cmnModule.BlankCheckValue(dr("serchcd"), cmn.cmnModule.TypeS.Str).ToString().PadRight(5) & ":" &
+                    cmn.cmnModule.BlankCheckValue(dr("syohin_name"), cmn.cmnModule.TypeS.Str).ToString())
 
-                Me.SyohinNameList.Add(cmn.cmnModule.BlankCheckValue(dr("serchcd"), cmn.cmnModule.TypeS.Null).ToString().PadRight(5) & ":" &
-                    cmn.cmnModule.BlankCheckValue(dr("syohin_name"), cmn.cmnModule.TypeS.Null).ToString())
+                Me.SyohinNameList.Add(cmn.cmnModule.BlankCheckValue(dr("serchcd"), cmn.cmnModule.TypeS.Str).ToString().PadRight(5) & ":" &
+                    cmn.cmnModule.BlankCheckValue(dr("syohin_name"), cmn.cmnModule.TypeS.Str).ToString())
             Next
 
             ' -1 leaves nothing selected, unlike the tekiyo and dentype combos, which start on the
@@ -385,9 +385,9 @@ Partial Public Class FrmHassouYotei
 
         If dt.Tables(0).Rows.Count > 0 Then
             For Each dr As DataRow In dt.Tables(0).Rows
-                Me.SyobunList.Add(cmn.cmnModule.BlankCheckValue(dr("hinsyu_cd"), cmn.cmnModule.TypeS.Null).ToString())
+                Me.SyobunList.Add(cmn.cmnModule.BlankCheckValue(dr("hinsyu_cd"), cmn.cmnModule.TypeS.Str).ToString())
 
-                Me.cmb_syobun.Items.Add(cmn.cmnModule.BlankCheckValue(dr("hinsyu_name"), cmn.cmnModule.TypeS.Null))
+                Me.cmb_syobun.Items.Add(cmn.cmnModule.BlankCheckValue(dr("hinsyu_name"), cmn.cmnModule.TypeS.Str))
             Next
             Me.cmb_syobun.SelectedIndex = -1
         End If

@@ -122,17 +122,17 @@ Partial Public Class FrmReservation
                 lbl_irai_id.Text = dr.Item("irai_id")
                 ' The name subqueries yield NULL when no Customer row matches the id, so
                 ' BlankCheckValue is applied to them.
-                lbl_irai_name.Text = BlankCheckValue(dr.Item("irai_name"), TypeS.TypeS)
+                lbl_irai_name.Text = BlankCheckValue(dr.Item("irai_name"), TypeS.Str)
 
                 lbl_seikyu_id.Text = dr.Item("seikyu_id")
-                lbl_seikyu_name.Text = BlankCheckValue(dr.Item("seikyu_name"), TypeS.TypeS)
+                lbl_seikyu_name.Text = BlankCheckValue(dr.Item("seikyu_name"), TypeS.Str)
 
                 lbl_todoke_id.Text = dr.Item("todoke_id")
-                lbl_todoke_name.Text = BlankCheckValue(dr.Item("todoke_name"), TypeS.TypeS)
+                lbl_todoke_name.Text = BlankCheckValue(dr.Item("todoke_name"), TypeS.Str)
                 ' The recipient address is kept in is_add1 and is not shown on a label here.
-                is_add1 = BlankCheckValue(dr.Item("todoke_add1"), TypeS.TypeS)
+                is_add1 = BlankCheckValue(dr.Item("todoke_add1"), TypeS.Str)
 
-                txb_memo.Text = BlankCheckValue(dr.Item("order_memo"), TypeS.TypeS)
+                txb_memo.Text = BlankCheckValue(dr.Item("order_memo"), TypeS.Str)
 
                 If dr.Item("nyukin_cd").ToString Is Nothing Then
                     cmb_siharai.SelectedIndex = 0
@@ -196,7 +196,7 @@ Partial Public Class FrmReservation
                 If dr.Item("connect_type").ToString = Nothing Then
                     cmb_connect.SelectedIndex = 0
                 Else
-                    cmb_connect.SelectedValue = BlankCheckValue(dr.Item("connect_type"), TypeS.TypeS)
+                    cmb_connect.SelectedValue = BlankCheckValue(dr.Item("connect_type"), TypeS.Str)
                 End If
 
                 If dr.Item("hinagata_id").ToString = Nothing Then
@@ -288,7 +288,7 @@ Partial Public Class FrmReservation
                 Else
                     ' The cycle is also matched by value; the index test below then depends on
                     ' where that value sits in the list.
-                    cmb_period_cycle.SelectedValue = BlankCheckValue(dr.Item("period_cycle"), TypeS.TypeS)
+                    cmb_period_cycle.SelectedValue = BlankCheckValue(dr.Item("period_cycle"), TypeS.Str)
                 End If
 
                 ' Index 1 disables the weekday panel and clears every weekday box; other cycles
@@ -331,9 +331,9 @@ Partial Public Class FrmReservation
                     cmb_period_syohins3.SelectedIndex = ListSyohin.IndexOf(dr.Item("period_syohins3").ToString)
                 End If
 
-                txb_period_syohin_su.Text = BlankCheckValue(dr.Item("period_syohin_su"), TypeS.TypeN)
-                txb_period_syohin_su2.Text = BlankCheckValue(dr.Item("period_syohin_su2"), TypeS.TypeN)
-                txb_period_syohin_su3.Text = BlankCheckValue(dr.Item("period_syohin_su3"), TypeS.TypeN)
+                txb_period_syohin_su.Text = BlankCheckValue(dr.Item("period_syohin_su"), TypeS.Num)
+                txb_period_syohin_su2.Text = BlankCheckValue(dr.Item("period_syohin_su2"), TypeS.Num)
+                txb_period_syohin_su3.Text = BlankCheckValue(dr.Item("period_syohin_su3"), TypeS.Num)
 
                 Dim clsCmn As New ExTextBoxs.Cls_Cmn
 
@@ -359,9 +359,9 @@ Partial Public Class FrmReservation
 
                 ' The "#,##0" pattern groups thousands and drops decimals, e.g. 1234567 is shown
                 ' as "1,234,567".
-                txb_spot_syohin_tanka1.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_tanka1"), TypeS.TypeN), "#,##0", Cls_Cmn.EnumAvailableType.TypeN, txb_spot_syohin_tanka1.MaxLength)
-                txb_spot_syohin_su1.Text = BlankCheckValue(dr.Item("spot_syohin_su1"), TypeS.TypeN)
-                txb_spot_syohin_amount1.Text = BlankCheckValue(dr.Item("spot_syohin_amount1"), TypeS.TypeN)
+                txb_spot_syohin_tanka1.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_tanka1"), TypeS.Num), "#,##0", Cls_Cmn.EnumAvailableType.TypeN, txb_spot_syohin_tanka1.MaxLength)
+                txb_spot_syohin_su1.Text = BlankCheckValue(dr.Item("spot_syohin_su1"), TypeS.Num)
+                txb_spot_syohin_amount1.Text = BlankCheckValue(dr.Item("spot_syohin_amount1"), TypeS.Num)
 
                 If dr.Item("spot_syohin_id2").ToString Is Nothing Then
                     cmb_spot_syohin2.SelectedIndex = 0
@@ -369,9 +369,9 @@ Partial Public Class FrmReservation
                     cmb_spot_syohin2.SelectedIndex = ListSyohin.IndexOf(dr.Item("spot_syohin_id2").ToString)
                 End If
 
-                txb_spot_syohin_tanka2.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_tanka2"), TypeS.TypeN), "#,##0", Cls_Cmn.EnumAvailableType.TypeN, txb_spot_syohin_tanka2.MaxLength)
-                txb_spot_syohin_su2.Text = BlankCheckValue(dr.Item("spot_syohin_su2"), TypeS.TypeN)
-                txb_spot_syohin_amount2.Text = BlankCheckValue(dr.Item("spot_syohin_amount2"), TypeS.TypeN)
+                txb_spot_syohin_tanka2.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_tanka2"), TypeS.Num), "#,##0", Cls_Cmn.EnumAvailableType.TypeN, txb_spot_syohin_tanka2.MaxLength)
+                txb_spot_syohin_su2.Text = BlankCheckValue(dr.Item("spot_syohin_su2"), TypeS.Num)
+                txb_spot_syohin_amount2.Text = BlankCheckValue(dr.Item("spot_syohin_amount2"), TypeS.Num)
 
                 If dr.Item("spot_syohin_id3").ToString Is Nothing Then
                     cmb_spot_syohin3.SelectedIndex = 0
@@ -379,19 +379,19 @@ Partial Public Class FrmReservation
                     cmb_spot_syohin3.SelectedIndex = ListSyohin.IndexOf(dr.Item("spot_syohin_id3").ToString)
                 End If
 
-                txb_spot_syohin_tanka3.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_tanka3"), TypeS.TypeN), "#,##0", Cls_Cmn.EnumAvailableType.TypeN, txb_spot_syohin_tanka2.MaxLength)
-                txb_spot_syohin_su3.Text = BlankCheckValue(dr.Item("spot_syohin_su3"), TypeS.TypeN)
-                txb_spot_syohin_amount3.Text = BlankCheckValue(dr.Item("spot_syohin_amount3"), TypeS.TypeN)
+                txb_spot_syohin_tanka3.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_tanka3"), TypeS.Num), "#,##0", Cls_Cmn.EnumAvailableType.TypeN, txb_spot_syohin_tanka2.MaxLength)
+                txb_spot_syohin_su3.Text = BlankCheckValue(dr.Item("spot_syohin_su3"), TypeS.Num)
+                txb_spot_syohin_amount3.Text = BlankCheckValue(dr.Item("spot_syohin_amount3"), TypeS.Num)
 
                 ' These replace the amounts written above with the formatted form, limited by the
                 ' length of the total box.
-                txb_spot_syohin_amount1.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_amount1"), TypeS.TypeN), "#,##0", Cls_Cmn.EnumAvailableType.TypeN, txb_spot_syohin_amount_sum.MaxLength)
-                txb_spot_syohin_amount2.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_amount2"), TypeS.TypeN), "#,##0", Cls_Cmn.EnumAvailableType.TypeN, txb_spot_syohin_amount_sum.MaxLength)
-                txb_spot_syohin_amount3.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_amount3"), TypeS.TypeN), "#,##0", Cls_Cmn.EnumAvailableType.TypeN, txb_spot_syohin_amount_sum.MaxLength)
+                txb_spot_syohin_amount1.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_amount1"), TypeS.Num), "#,##0", Cls_Cmn.EnumAvailableType.TypeN, txb_spot_syohin_amount_sum.MaxLength)
+                txb_spot_syohin_amount2.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_amount2"), TypeS.Num), "#,##0", Cls_Cmn.EnumAvailableType.TypeN, txb_spot_syohin_amount_sum.MaxLength)
+                txb_spot_syohin_amount3.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_amount3"), TypeS.Num), "#,##0", Cls_Cmn.EnumAvailableType.TypeN, txb_spot_syohin_amount_sum.MaxLength)
 
                 ' When the count is empty the box keeps the value ue_new left in it.
                 If dr.Item("period_cycle_su").ToString <> Nothing Then
-                    txt_period_cycle_su.Text = BlankCheckValue(dr.Item("period_cycle_su"), TypeS.TypeI)
+                    txt_period_cycle_su.Text = BlankCheckValue(dr.Item("period_cycle_su"), TypeS.Num)
                 End If
 
                 ' A null or empty colour restores ini_color on both the period and the spot

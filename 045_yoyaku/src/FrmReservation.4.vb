@@ -177,7 +177,7 @@ Partial Public Class FrmReservation
         ' ListSyohin is read by the combo's SelectedIndex. Each product combo therefore needs a
         ' selection, and the list must keep the combo's item order.
         ls_syohin = Me.ListSyohin(Me.cmb_period_syohins.SelectedIndex)
-        ld_suryo = CDec(BlankCheckValue(lc_cmn.ReleaseFormatText(Me.txb_period_syohin_su.Text, "#,##0", ExTextBoxs.Cls_Cmn.EnumAvailableType.Numeric), TypeS.numbertype))
+        ld_suryo = CDec(BlankCheckValue(lc_cmn.ReleaseFormatText(Me.txb_period_syohin_su.Text, "#,##0", ExTextBoxs.Cls_Cmn.EnumAvailableType.Numeric), TypeS.Num))
         bl_sts = lc_syohin.SearchKeySyohin(ls_syohin, ClsGloval.gs_company, Nothing, Nothing)
 
         If bl_sts = True Then
@@ -194,7 +194,7 @@ Partial Public Class FrmReservation
 
 
         ls_syohin = Me.ListSyohin(Me.cmb_period_syohins2.SelectedIndex)
-        ld_suryo = CDec(BlankCheckValue(lc_cmn.ReleaseFormatText(Me.txb_period_syohin_su2.Text, "#,##0", ExTextBoxs.Cls_Cmn.EnumAvailableType.Numeric), TypeS.numbertype))
+        ld_suryo = CDec(BlankCheckValue(lc_cmn.ReleaseFormatText(Me.txb_period_syohin_su2.Text, "#,##0", ExTextBoxs.Cls_Cmn.EnumAvailableType.Numeric), TypeS.Num))
 
         bl_sts = lc_syohin.SearchKeySyohin(ls_syohin, ClsGloval.gs_company, Nothing, Nothing)
 
@@ -209,7 +209,7 @@ Partial Public Class FrmReservation
         ld_sum_juryo = ld_sum_juryo + ld_juryo
 
         ls_syohin = Me.ListSyohin(Me.cmb_period_syohins3.SelectedIndex)
-        ld_suryo = CDec(BlankCheckValue(lc_cmn.ReleaseFormatText(Me.txb_period_syohin_su3.Text, "#,##0", ExTextBoxs.Cls_Cmn.EnumAvailableType.Numeric), TypeS.numbertype))
+        ld_suryo = CDec(BlankCheckValue(lc_cmn.ReleaseFormatText(Me.txb_period_syohin_su3.Text, "#,##0", ExTextBoxs.Cls_Cmn.EnumAvailableType.Numeric), TypeS.Num))
 
         bl_sts = lc_syohin.SearchKeySyohin(ls_syohin, ClsGloval.gs_company, Nothing, Nothing)
 
@@ -231,9 +231,9 @@ Partial Public Class FrmReservation
         If bl_sts = True Then
             ' Lead days come back negated, so a stored 2 gives -2. When the lookup finds nothing,
             ' lead days, morning days and charge all stay 0.
-            li_nissu = CInt(BlankCheckValue(lc_syohin.SyoyoNissu, TypeS.typeInt) * -1)
-            li_gozen_nissu = CInt(BlankCheckValue(lc_syohin.GozenNissu, TypeS.typeInt) * -1)
-            ll_soryo = CLng(BlankCheckValue(lc_syohin.Soryo, TypeS.numbertype))
+            li_nissu = CInt(BlankCheckValue(lc_syohin.SyoyoNissu, TypeS.Num) * -1)
+            li_gozen_nissu = CInt(BlankCheckValue(lc_syohin.GozenNissu, TypeS.Num) * -1)
+            ll_soryo = CLng(BlankCheckValue(lc_syohin.Soryo, TypeS.Num))
         Else
             '存在しない場合、なし
             li_nissu = 0
@@ -343,7 +343,7 @@ Partial Public Class FrmReservation
             End If
 
             '小口電種の指定が有りの場合
-            If BlankCheckValue(ls_koguti_dentype, TypeS.typeStr).ToString <> "" Then
+            If BlankCheckValue(ls_koguti_dentype, TypeS.Str).ToString <> "" Then
                 ' A non-blank small-parcel slip type in the slip settings sets the parcel print
                 ' count to 1. Otherwise the count stays 0 and KogutiDentype is Nothing.
                 ls_print_su_koguti = 1
@@ -470,20 +470,20 @@ Partial Public Class FrmReservation
                 End If
 
 
-                lstr_buy.Customer_name = CStr(BlankCheckValue(lcs_cust_irai.Cname, TypeS.typeStr))
-                lstr_buy.Customer_kana = CStr(BlankCheckValue(lcs_cust_irai.Ckana, TypeS.typeStr))
-                lstr_buy.Customer_zip = CStr(BlankCheckValue(lcs_cust_irai.Czip, TypeS.typeStr))
-                lstr_buy.Customer_add1 = CStr(BlankCheckValue(lcs_cust_irai.Cadd1, TypeS.typeStr))
-                lstr_buy.Customer_add2 = CStr(BlankCheckValue(lcs_cust_irai.Cadd2, TypeS.typeStr))
-                lstr_buy.Customer_add3 = CStr(BlankCheckValue(lcs_cust_irai.Cadd3, TypeS.typeStr))
-                lstr_buy.Customer_tel = CStr(BlankCheckValue(lcs_cust_irai.Ctel, TypeS.typeStr))
-                lstr_buy.Customer_fax = CStr(BlankCheckValue(lcs_cust_irai.Cfax, TypeS.typeStr))
-                lstr_buy.Customer_keitai = CStr(BlankCheckValue(lcs_cust_irai.Ckeitai, TypeS.typeStr))
-                lstr_buy.Customer_email = CStr(BlankCheckValue(lcs_cust_irai.Cemail, TypeS.typeStr))
-                lstr_buy.Customer_nyukin = CStr(BlankCheckValue(lcs_cust_irai.Cnyukin, TypeS.typeStr))
-                lstr_buy.Customer_hurikomi = CStr(BlankCheckValue(lcs_cust_irai.Churikomi, TypeS.typeStr))
-                lstr_buy.Customer_tyukai = CStr(BlankCheckValue(lcs_cust_irai.Ctyukai, TypeS.typeStr))
-                lstr_buy.Customer_tel2 = CStr(BlankCheckValue(lcs_cust_irai.Ctel2, TypeS.typeStr))
+                lstr_buy.Customer_name = CStr(BlankCheckValue(lcs_cust_irai.Cname, TypeS.Str))
+                lstr_buy.Customer_kana = CStr(BlankCheckValue(lcs_cust_irai.Ckana, TypeS.Str))
+                lstr_buy.Customer_zip = CStr(BlankCheckValue(lcs_cust_irai.Czip, TypeS.Str))
+                lstr_buy.Customer_add1 = CStr(BlankCheckValue(lcs_cust_irai.Cadd1, TypeS.Str))
+                lstr_buy.Customer_add2 = CStr(BlankCheckValue(lcs_cust_irai.Cadd2, TypeS.Str))
+                lstr_buy.Customer_add3 = CStr(BlankCheckValue(lcs_cust_irai.Cadd3, TypeS.Str))
+                lstr_buy.Customer_tel = CStr(BlankCheckValue(lcs_cust_irai.Ctel, TypeS.Str))
+                lstr_buy.Customer_fax = CStr(BlankCheckValue(lcs_cust_irai.Cfax, TypeS.Str))
+                lstr_buy.Customer_keitai = CStr(BlankCheckValue(lcs_cust_irai.Ckeitai, TypeS.Str))
+                lstr_buy.Customer_email = CStr(BlankCheckValue(lcs_cust_irai.Cemail, TypeS.Str))
+                lstr_buy.Customer_nyukin = CStr(BlankCheckValue(lcs_cust_irai.Cnyukin, TypeS.Str))
+                lstr_buy.Customer_hurikomi = CStr(BlankCheckValue(lcs_cust_irai.Churikomi, TypeS.Str))
+                lstr_buy.Customer_tyukai = CStr(BlankCheckValue(lcs_cust_irai.Ctyukai, TypeS.Str))
+                lstr_buy.Customer_tel2 = CStr(BlankCheckValue(lcs_cust_irai.Ctel2, TypeS.Str))
 
                 lstr_buy.toroku_dt = Date.Now.ToString("yyyy/MM/dd HH:mm:ss")
                 lstr_buy.koshin_dt = Date.Now.ToString("yyyy/MM/dd HH:mm:ss")
@@ -496,10 +496,10 @@ Partial Public Class FrmReservation
                     lstr_buy.Nyukin_Status = "2"
                 End If
 
-                lstr_buy.Customer_name2 = CStr(BlankCheckValue(lcs_cust_irai.Cname2, TypeS.typeStr))
+                lstr_buy.Customer_name2 = CStr(BlankCheckValue(lcs_cust_irai.Cname2, TypeS.Str))
                 lstr_buy.seikyu_cd = ls_seikyu_id.ToString
-                lstr_buy.keisyo = CStr(BlankCheckValue(lcs_cust_irai.Ckeisyo, TypeS.typeStr))
-                lstr_buy.biko = CStr(BlankCheckValue(txb_memo.Text, TypeS.typeStr))
+                lstr_buy.keisyo = CStr(BlankCheckValue(lcs_cust_irai.Ckeisyo, TypeS.Str))
+                lstr_buy.biko = CStr(BlankCheckValue(txb_memo.Text, TypeS.Str))
 
                 lstr_buy.seikyu_taisyo_flg = seikyu_prn
                 lstr_buy.seikyu_print_flg = "0"
@@ -588,23 +588,23 @@ Partial Public Class FrmReservation
                 ' three product slots go on that line.
                 lcs_buydetail.row_no = "1"
                 lcs_buydetail.Customer_id = ls_todoke_id.ToString
-                lcs_buydetail.Customer_name = CStr(BlankCheckValue(lcs_cust_irai.Cname, TypeS.typeStr))
-                lcs_buydetail.Customer_kana = CStr(BlankCheckValue(lcs_cust_irai.Ckana, TypeS.typeStr))
-                lcs_buydetail.Customer_zip = CStr(BlankCheckValue(lcs_cust_irai.Czip, TypeS.typeStr))
-                lcs_buydetail.Customer_add1 = CStr(BlankCheckValue(lcs_cust_irai.Cadd1, TypeS.typeStr))
-                lcs_buydetail.Customer_add2 = CStr(BlankCheckValue(lcs_cust_irai.Cadd2, TypeS.typeStr))
-                lcs_buydetail.Customer_add3 = CStr(BlankCheckValue(lcs_cust_irai.Cadd3, TypeS.typeStr))
-                lcs_buydetail.Customer_tel = CStr(BlankCheckValue(lcs_cust_irai.Ctel, TypeS.typeStr))
-                lcs_buydetail.Customer_fax = CStr(BlankCheckValue(lcs_cust_irai.Cfax, TypeS.typeStr))
-                lcs_buydetail.Customer_keitai = CStr(BlankCheckValue(lcs_cust_irai.Ckeitai, TypeS.typeStr))
-                lcs_buydetail.Customer_email = CStr(BlankCheckValue(lcs_cust_irai.Cemail, TypeS.typeStr))
+                lcs_buydetail.Customer_name = CStr(BlankCheckValue(lcs_cust_irai.Cname, TypeS.Str))
+                lcs_buydetail.Customer_kana = CStr(BlankCheckValue(lcs_cust_irai.Ckana, TypeS.Str))
+                lcs_buydetail.Customer_zip = CStr(BlankCheckValue(lcs_cust_irai.Czip, TypeS.Str))
+                lcs_buydetail.Customer_add1 = CStr(BlankCheckValue(lcs_cust_irai.Cadd1, TypeS.Str))
+                lcs_buydetail.Customer_add2 = CStr(BlankCheckValue(lcs_cust_irai.Cadd2, TypeS.Str))
+                lcs_buydetail.Customer_add3 = CStr(BlankCheckValue(lcs_cust_irai.Cadd3, TypeS.Str))
+                lcs_buydetail.Customer_tel = CStr(BlankCheckValue(lcs_cust_irai.Ctel, TypeS.Str))
+                lcs_buydetail.Customer_fax = CStr(BlankCheckValue(lcs_cust_irai.Cfax, TypeS.Str))
+                lcs_buydetail.Customer_keitai = CStr(BlankCheckValue(lcs_cust_irai.Ckeitai, TypeS.Str))
+                lcs_buydetail.Customer_email = CStr(BlankCheckValue(lcs_cust_irai.Cemail, TypeS.Str))
 
-                lcs_buydetail.Customer_tel2 = CStr(BlankCheckValue(lcs_cust_irai.Ctel2, TypeS.typeStr))
-                lcs_buydetail.keisyo = CStr(BlankCheckValue(lcs_cust_irai.Ckeisyo, TypeS.typeStr))
+                lcs_buydetail.Customer_tel2 = CStr(BlankCheckValue(lcs_cust_irai.Ctel2, TypeS.Str))
+                lcs_buydetail.keisyo = CStr(BlankCheckValue(lcs_cust_irai.Ckeisyo, TypeS.Str))
 
                 lcs_buydetail.toroku_dt = Date.Now.ToString("yyyy/MM/dd HH:mm:ss")
                 lcs_buydetail.koshin_dt = Date.Now.ToString("yyyy/MM/dd HH:mm:ss")
-                lcs_buydetail.Customer_name2 = CStr(BlankCheckValue(lcs_cust_irai.Cname2, TypeS.typeStr))
+                lcs_buydetail.Customer_name2 = CStr(BlankCheckValue(lcs_cust_irai.Cname2, TypeS.Str))
 
                 lcs_buydetail.syohin_id1 = dr_temp("syohin_id1").ToString
                 lcs_buydetail.Syohin_su1 = dr_temp("syohin_su1").ToString

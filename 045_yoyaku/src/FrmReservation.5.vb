@@ -370,13 +370,13 @@ Partial Public Class FrmReservation
                     ' The search code is padded to 5 characters so the colons line up in the name
                     ' column.
                     fps_list.Cells(wi_chk, 0).Value = _
-                        BlankCheckValue(dr.Item("serchcd"), TypeS.NvChar).ToString.PadRight(5) + ":" + _
-                        BlankCheckValue(dr("syohin_name"), TypeS.NvChar)
+                        BlankCheckValue(dr.Item("serchcd"), TypeS.Str).ToString.PadRight(5) + ":" + _
+                        BlankCheckValue(dr("syohin_name"), TypeS.Str)
 
                     fps_list.Cells(wi_chk, 1).Value = dr("syohin_id")
-                    fps_list.Cells(wi_chk, 2).Value = BlankCheckValue(dr("save_su"), TypeS.BitInt)
-                    fps_list.Cells(wi_chk, 3).Value = BlankCheckValue(dr("miwari_su"), TypeS.BitInt)
-                    fps_list.Cells(wi_chk, 4).Value = BlankCheckValue(dr("total_su"), TypeS.BitInt)
+                    fps_list.Cells(wi_chk, 2).Value = BlankCheckValue(dr("save_su"), TypeS.Num)
+                    fps_list.Cells(wi_chk, 3).Value = BlankCheckValue(dr("miwari_su"), TypeS.Num)
+                    fps_list.Cells(wi_chk, 4).Value = BlankCheckValue(dr("total_su"), TypeS.Num)
                     Do While dt_dt <= idt_e
                         Dim nct As New NumberCellType
                         nct.DecimalPlaces = 0
@@ -446,7 +446,7 @@ Partial Public Class FrmReservation
         e.Cancel = True
         Dim fryoyaku As New FrmYoyakuDetail
         fryoyaku.is_syohincd = fps_list.Cells(e.Row, 1).Value.ToString
-        fryoyaku.is_syohinname = BlankCheckValue(fps_list.Cells(e.Row, 0).Value, TypeS.NvChar)
+        fryoyaku.is_syohinname = BlankCheckValue(fps_list.Cells(e.Row, 0).Value, TypeS.Str)
         Select Case e.Column
             Case 2
                 '保存数

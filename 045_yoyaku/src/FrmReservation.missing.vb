@@ -80,8 +80,8 @@ Partial Public Class FrmReservation
             Exit Sub
         End If
         For Each dr As DataRow In ds.Tables(0).Rows
-            list.Add(BlankCheckValue(dr(0), TypeS.TypeS).ToString.Trim)
-            cmb.Items.Add(BlankCheckValue(dr(1), TypeS.TypeS).ToString)
+            list.Add(BlankCheckValue(dr(0), TypeS.Str).ToString.Trim)
+            cmb.Items.Add(BlankCheckValue(dr(1), TypeS.Str).ToString)
         Next
     End Sub
 
@@ -121,7 +121,7 @@ Partial Public Class FrmReservation
             ListSyohin.Add(dr("syohin_cd").ToString)
             ListSyohinTanka.Add(CLng(Val(dr("tanka").ToString)))
             For Each cmb As ComboBox In cmbs
-                cmb.Items.Add(BlankCheckValue(dr("serchcd"), TypeS.TypeS).ToString.PadRight(5) & ":" & BlankCheckValue(dr("syohin_name"), TypeS.TypeS).ToString)
+                cmb.Items.Add(BlankCheckValue(dr("serchcd"), TypeS.Str).ToString.PadRight(5) & ":" & BlankCheckValue(dr("syohin_name"), TypeS.Str).ToString)
             Next
         Next
     End Sub
@@ -142,7 +142,7 @@ Partial Public Class FrmReservation
             For Each dr As DataRow In ds.Tables(0).Rows
                 If dr("kibo_jikan").ToString.Trim <> "0" Then
                     ListKibojikan.Add(dr("kibo_jikan").ToString.Trim)
-                    cmb_kibojikan.Items.Add(BlankCheckValue(dr("jikan_name"), TypeS.TypeS))
+                    cmb_kibojikan.Items.Add(BlankCheckValue(dr("jikan_name"), TypeS.Str))
                 End If
             Next
         End If
@@ -361,20 +361,20 @@ Partial Public Class FrmReservation
     Private Sub AddcustomerIrai(ByVal CustInfo As List(Of StrCustomer))
         If CustInfo.Count <= 0 Then Exit Sub
         lbl_irai_id.Text = CustInfo(0).Customer_id.ToString
-        lbl_irai_name.Text = BlankCheckValue(CustInfo(0).Customer_name, TypeS.TypeS)
+        lbl_irai_name.Text = BlankCheckValue(CustInfo(0).Customer_name, TypeS.Str)
     End Sub
 
     Private Sub Addcustomer_Seikyu(ByVal CustInfo As List(Of StrCustomer))
         If CustInfo.Count <= 0 Then Exit Sub
         lbl_seikyu_id.Text = CustInfo(0).Customer_id.ToString
-        lbl_seikyu_name.Text = BlankCheckValue(CustInfo(0).Customer_name, TypeS.TypeS)
+        lbl_seikyu_name.Text = BlankCheckValue(CustInfo(0).Customer_name, TypeS.Str)
     End Sub
 
     Private Sub AddcustomerTodoke(ByVal CustInfo As List(Of StrCustomer))
         If CustInfo.Count <= 0 Then Exit Sub
         lbl_todoke_id.Text = CustInfo(0).Customer_id.ToString
-        lbl_todoke_name.Text = BlankCheckValue(CustInfo(0).Customer_name, TypeS.TypeS)
-        is_add1 = BlankCheckValue(CustInfo(0).Customer_add1, TypeS.TypeS)
+        lbl_todoke_name.Text = BlankCheckValue(CustInfo(0).Customer_name, TypeS.Str)
+        is_add1 = BlankCheckValue(CustInfo(0).Customer_add1, TypeS.Str)
     End Sub
 
     ''' <summary>

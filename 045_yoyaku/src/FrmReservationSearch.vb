@@ -304,11 +304,11 @@ Public Class FrmReservationSearch
                         fps_list.Cells(i_rc, 5).Value = "ｽﾎﾟｯﾄ"
                     End If
 
-                    fps_list.Cells(i_rc, 6).Value = BlankCheckValue(dtrow("irai_name"), TypeS.StringType)
-                    fps_list.Cells(i_rc, 7).Value = BlankCheckValue(dtrow("seikyu_name"), TypeS.StringType)
-                    fps_list.Cells(i_rc, 8).Value = BlankCheckValue(dtrow("todoke_name"), TypeS.StringType)
-                    fps_list.Cells(i_rc, 9).Value = BlankCheckValue(dtrow("order_memo"), TypeS.StringType)
-                    fps_list.Cells(i_rc, 10).Value = BlankCheckValue(dtrow("siharai_name"), TypeS.StringType)
+                    fps_list.Cells(i_rc, 6).Value = BlankCheckValue(dtrow("irai_name"), TypeS.Str)
+                    fps_list.Cells(i_rc, 7).Value = BlankCheckValue(dtrow("seikyu_name"), TypeS.Str)
+                    fps_list.Cells(i_rc, 8).Value = BlankCheckValue(dtrow("todoke_name"), TypeS.Str)
+                    fps_list.Cells(i_rc, 9).Value = BlankCheckValue(dtrow("order_memo"), TypeS.Str)
+                    fps_list.Cells(i_rc, 10).Value = BlankCheckValue(dtrow("siharai_name"), TypeS.Str)
                     ' The hidden column keeps the number as Int64, because column 3 holds padded
                     ' text. ue_select reads the number back from here.
                     fps_list.Cells(i_rc, 11).Value = l

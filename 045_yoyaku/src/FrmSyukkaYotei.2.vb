@@ -404,11 +404,11 @@ Partial Public Class FrmSyukkaYotei
 
                 ' PadRight(5) lines up codes of up to 5 characters before the colon. Longer codes
                 ' are not cut.
-                fps_list.Cells(row, 0).Value = BlankCheckValue(w_row("serchcd"), TypeS.str).ToString.PadRight(5) + ":" + BlankCheckValue(w_row("syohin_name"), TypeS.str)
+                fps_list.Cells(row, 0).Value = BlankCheckValue(w_row("serchcd"), TypeS.Str).ToString.PadRight(5) + ":" + BlankCheckValue(w_row("syohin_name"), TypeS.Str)
 
                 fps_list.Cells(row, 1).Value = w_row("syohin_id")
-                fps_list.Cells(row, 2).Value = BlankCheckValue(w_row("miwari_su"), TypeS.num)
-                fps_list.Cells(row, 3).Value = BlankCheckValue(w_row("total_su"), TypeS.num)
+                fps_list.Cells(row, 2).Value = BlankCheckValue(w_row("miwari_su"), TypeS.Num)
+                fps_list.Cells(row, 3).Value = BlankCheckValue(w_row("total_su"), TypeS.Num)
 
                 For Each w_selections As Date In mtc_cal.Selections
 

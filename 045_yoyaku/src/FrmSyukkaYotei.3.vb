@@ -26,7 +26,7 @@ Partial Public Class FrmSyukkaYotei
         Dim frm As FrmYoyakuJokyoDetail
         frm = New FrmYoyakuJokyoDetail
         frm.is_syohincd = Me.fps_list.Cells(e.Row, 1).Value.ToString
-        frm.is_syohinname = BlankCheckValue(Me.fps_list.Cells(e.Row, 0).Value, TypeS.文字列)
+        frm.is_syohinname = BlankCheckValue(Me.fps_list.Cells(e.Row, 0).Value, TypeS.Str)
 
         ' Column 2 sets no date, and column 3 sets waiateflg. Other columns pass the date in
         ' header row 1. A column without a date passes the range from column 4's date to the last
@@ -181,7 +181,7 @@ Partial Public Class FrmSyukkaYotei
                         ue_detail_add(1)
                         Do While result.Read() 'データの読み込みができた場合
                             rec_dt = CType(result.Item("hiduke"), Date)
-                            com = BlankCheckValue(result.Item("comment"), TypeS.文字列)
+                            com = BlankCheckValue(result.Item("comment"), TypeS.Str)
                             SetYoteiData(rec_dt, com)
                         Loop
                     End If
@@ -251,9 +251,9 @@ Partial Public Class FrmSyukkaYotei
                         ' lines arrive together. Product lines are gathered until the order number
                         ' or registration date changes.
                         If (denno = CLng(result.Item("Denno"))) AndAlso (den_dt = CDate(result.Item("den_toroku_dt"))) Then
-                            val3 = val3 & vbNewLine & BlankCheckValue(result.Item("Syohin_name"), TypeS.文字列) + "　×　" + result.Item("Syohin_su").ToString
+                            val3 = val3 & vbNewLine & BlankCheckValue(result.Item("Syohin_name"), TypeS.Str) + "　×　" + result.Item("Syohin_su").ToString
                         Else
-                            val3 = BlankCheckValue(result.Item("Syohin_name"), TypeS.文字列) + "　×　" + result.Item("Syohin_su").ToString
+                            val3 = BlankCheckValue(result.Item("Syohin_name"), TypeS.Str) + "　×　" + result.Item("Syohin_su").ToString
                             ' The first record has no previous order to flush. The last order is
                             ' flushed after the loop.
                             If recno <> 1 Then
@@ -262,7 +262,7 @@ Partial Public Class FrmSyukkaYotei
                             yotei_dt = result.Item("yotei_dt")
                             ' The header reads like "name (2 / 5)": 2 distinct detail rows of this
                             ' order fall on this date, out of 5 in the whole order.
-                            val2 = BlankCheckValue(result.Item("Customer_name"), TypeS.文字列) + " (" + result.Item("meisai").ToString + " / " + result.Item("row").ToString + ")" & vbNewLine
+                            val2 = BlankCheckValue(result.Item("Customer_name"), TypeS.Str) + " (" + result.Item("meisai").ToString + " / " + result.Item("row").ToString + ")" & vbNewLine
                             If result.Item("color_number").ToString = Nothing Then
                                 color = ""
                             Else

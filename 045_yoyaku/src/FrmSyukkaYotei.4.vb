@@ -92,7 +92,7 @@ Partial Public Class FrmSyukkaYotei
                     ue_detail_add_day(1)
                     While yoteireader.Read
                         my_yoteidate = CType(yoteireader("hiduke"), Date)
-                        biko_d = CStr(cmn.cmnModule.BlankCheckValue(yoteireader("comment"), cmn.cmnModule.TypeS.ty_String))
+                        biko_d = CStr(cmn.cmnModule.BlankCheckValue(yoteireader("comment"), cmn.cmnModule.TypeS.Str))
                         SetYoteiData_day(my_yoteidate, biko_d)
                     End While
                 End If
@@ -150,9 +150,9 @@ Partial Public Class FrmSyukkaYotei
                     While syohinreader.Read
                         If my_denno = CType(syohinreader("Denno"), Long) AndAlso
                         my_den_toroku_dt = CType(syohinreader("den_toroku_dt"), Date) Then
-                            syohin_s = syohin_s & vbCrLf & cmn.cmnModule.BlankCheckValue(syohinreader("Syohin_name"), cmn.cmnModule.TypeS.ty_String) + "　×　" + syohinreader("Syohin_su").ToString
+                            syohin_s = syohin_s & vbCrLf & cmn.cmnModule.BlankCheckValue(syohinreader("Syohin_name"), cmn.cmnModule.TypeS.Str) + "　×　" + syohinreader("Syohin_su").ToString
                         Else
-                            syohin_s = cmn.cmnModule.BlankCheckValue(syohinreader("Syohin_name"), cmn.cmnModule.TypeS.ty_String) + "　×　" + syohinreader("Syohin_su").ToString
+                            syohin_s = cmn.cmnModule.BlankCheckValue(syohinreader("Syohin_name"), cmn.cmnModule.TypeS.Str) + "　×　" + syohinreader("Syohin_su").ToString
                             ' odr2 is 1 only on the first row, when nothing has been collected
                             ' yet, so nothing is written out then.
                             If odr2 <> 1 Then
@@ -162,7 +162,7 @@ Partial Public Class FrmSyukkaYotei
                             ' meisai counts the order's detail rows due on this date, and row
                             ' counts all its detail rows. For example, "(2 / 5)" means 2 of the
                             ' order's 5 lines fall on this day.
-                            biko_s = cmn.cmnModule.BlankCheckValue(syohinreader("Customer_name"), cmn.cmnModule.TypeS.ty_String) + " (" + syohinreader("meisai").ToString + " / " + syohinreader("row").ToString + ")" & vbCrLf
+                            biko_s = cmn.cmnModule.BlankCheckValue(syohinreader("Customer_name"), cmn.cmnModule.TypeS.Str) + " (" + syohinreader("meisai").ToString + " / " + syohinreader("row").ToString + ")" & vbCrLf
                             ' A DBNull colour becomes "", which Visual Basic treats as equal to
                             ' Nothing. The button then keeps the default colour.
                             If syohinreader("color_number").ToString = Nothing Then

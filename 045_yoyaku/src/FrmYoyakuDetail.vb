@@ -259,7 +259,7 @@ Public Class FrmYoyakuDetail
                 fps_list.Cells(i1, 2).Locked = True
             End If
             ' Order type "0" shows as periodic and "1" as spot. Anything else shows blank.
-            Dim s_order_type As String = BlankCheckValue(row1("order_type"), TypeS.ZERO).ToString
+            Dim s_order_type As String = BlankCheckValue(row1("order_type"), TypeS.Str).ToString
             If s_order_type = "0" Then
                 fps_list.Cells(i1, 3).Value = "定期"
             ElseIf s_order_type = "1" Then

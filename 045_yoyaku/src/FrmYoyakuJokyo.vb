@@ -183,7 +183,7 @@ Public Class FrmYoyakuJokyo
 
                 fps_list.AddRows(idx_r, 1)                          'デフォルト行追加
 
-                fps_list.Cells(idx_r, 0).Value = BlankCheckValue(dr("serchcd"), cmn.cmnModule.TypeS.TypeString).ToString.PadRight(5) + ":" + BlankCheckValue(dr("syohin_name"), cmn.cmnModule.TypeS.TypeString)
+                fps_list.Cells(idx_r, 0).Value = BlankCheckValue(dr("serchcd"), cmn.cmnModule.TypeS.Str).ToString.PadRight(5) + ":" + BlankCheckValue(dr("syohin_name"), cmn.cmnModule.TypeS.Str)
                 fps_list.Cells(idx_r, 1).Value = dr("syohin_id")    '商品IDセット
 
                 Do While dt <= idt_e                            '指定期間のカラムまで
@@ -287,7 +287,7 @@ Public Class FrmYoyakuJokyo
         frm = New FrmYoyakuJokyoDetail
 
         frm.is_syohincd = Me.fps_list.Cells(e.Row, 1).Value.ToString
-        frm.is_syohinname = BlankCheckValue(Me.fps_list.Cells(e.Row, 0).Value, cmn.cmnModule.TypeS.TypeString)
+        frm.is_syohinname = BlankCheckValue(Me.fps_list.Cells(e.Row, 0).Value, cmn.cmnModule.TypeS.Str)
 
         ' Only the total column has no date in the hidden header row, so it opens the details for
         ' the whole range, from the first date column to the last.

@@ -235,10 +235,10 @@ Public Class FrmYoyakuJokyoDetail
             End If
             ' Every row starts unflagged, so a save right after loading writes nothing.
             fps_list.Cells(ii, 15).Value = 0 '更新FLG '0:未更新、1:更新
-            fps_list.Cells(ii, 17).Value = BlankCheckValue(cdr("kibo_biko"), TypeS.EnmString).ToString '配達希望：備考
-            fps_list.Cells(ii, 18).Value = BlankCheckValue(cdr("jikan_biko"), TypeS.EnmString).ToString '時間指定：備考
+            fps_list.Cells(ii, 17).Value = BlankCheckValue(cdr("kibo_biko"), TypeS.Str).ToString '配達希望：備考
+            fps_list.Cells(ii, 18).Value = BlankCheckValue(cdr("jikan_biko"), TypeS.Str).ToString '時間指定：備考
             '配達希望・時間指定備考がある場合は▼ボタンを押すとそのデータが出てくる。
-            If BlankCheckValue(cdr("kibo_biko"), TypeS.EnmString).ToString <> "" Or BlankCheckValue(cdr("jikan_biko"), TypeS.EnmString).ToString <> "" Then
+            If BlankCheckValue(cdr("kibo_biko"), TypeS.Str).ToString <> "" Or BlankCheckValue(cdr("jikan_biko"), TypeS.Str).ToString <> "" Then
                 Dim Ewils As New FarPoint.Win.Spread.CellType.ButtonCellType
                 Ewils.Text = "▼"
                 Ewils.ShadowSize = 3
@@ -584,8 +584,8 @@ Public Class FrmYoyakuJokyoDetail
         If frm_bikopre.IsDisposed = True Or frm_bikopre Is Nothing Then
             Exit Sub
         Else
-            frm_bikopre.is_kibobiko = BlankCheckValue(fps_list.Cells(e.Row, 17).Value, TypeS.EnmString).ToString
-            frm_bikopre.is_jikanbiko = BlankCheckValue(fps_list.Cells(e.Row, 18).Value, TypeS.EnmString).ToString()
+            frm_bikopre.is_kibobiko = BlankCheckValue(fps_list.Cells(e.Row, 17).Value, TypeS.Str).ToString
+            frm_bikopre.is_jikanbiko = BlankCheckValue(fps_list.Cells(e.Row, 18).Value, TypeS.Str).ToString()
             frm_bikopre.ue_query()
         End If
     End Sub
@@ -597,8 +597,8 @@ Public Class FrmYoyakuJokyoDetail
         If frm_bikopre.IsDisposed = True Or frm_bikopre Is Nothing Then
             Exit Sub
         Else
-            frm_bikopre.is_kibobiko = BlankCheckValue(fps_list.Cells(e.Range.Row, 17).Value, TypeS.EnmString).ToString
-            frm_bikopre.is_jikanbiko = BlankCheckValue(fps_list.Cells(e.Range.Row, 18).Value, TypeS.EnmString).ToString()
+            frm_bikopre.is_kibobiko = BlankCheckValue(fps_list.Cells(e.Range.Row, 17).Value, TypeS.Str).ToString
+            frm_bikopre.is_jikanbiko = BlankCheckValue(fps_list.Cells(e.Range.Row, 18).Value, TypeS.Str).ToString()
             frm_bikopre.ue_query()
         End If
     End Sub
@@ -705,8 +705,8 @@ Public Class FrmYoyakuJokyoDetail
         Catch ex As Exception
 
         End Try
-        frm_bikopre.is_kibobiko = BlankCheckValue(Me.fps_list.Cells(fps_list.ActiveRowIndex, 17).Value, TypeS.EnmString).ToString
-        frm_bikopre.is_jikanbiko = BlankCheckValue(Me.fps_list.Cells(fps_list.ActiveRowIndex, 18).Value, TypeS.EnmString).ToString()
+        frm_bikopre.is_kibobiko = BlankCheckValue(Me.fps_list.Cells(fps_list.ActiveRowIndex, 17).Value, TypeS.Str).ToString
+        frm_bikopre.is_jikanbiko = BlankCheckValue(Me.fps_list.Cells(fps_list.ActiveRowIndex, 18).Value, TypeS.Str).ToString()
         frm_bikopre.ue_query()
     End Sub
 End Class

@@ -319,11 +319,11 @@ Partial Public Class Frm_create_tyumon
     End Sub
 
     Private Sub fp_hanpu_EditModeOn(ByVal sender As Object, ByVal e As EventArgs) Handles fp_hanpu.EditModeOn
-        hanpu_maeval = BlankCheckValue(fps_hanpu.ActiveCell.Value, TypeS.TypeString).ToString
+        hanpu_maeval = BlankCheckValue(fps_hanpu.ActiveCell.Value, TypeS.Str).ToString
     End Sub
 
     Private Sub fp_hanpu_EditModeOff(ByVal sender As Object, ByVal e As EventArgs) Handles fp_hanpu.EditModeOff
-        If BlankCheckValue(fps_hanpu.ActiveCell.Value, TypeS.TypeString).ToString <> hanpu_maeval Then
+        If BlankCheckValue(fps_hanpu.ActiveCell.Value, TypeS.Str).ToString <> hanpu_maeval Then
             fps_hanpu.Cells(fps_hanpu.ActiveRowIndex, 25).Value = 1
             SetHanpuKensu()
         End If

@@ -58,8 +58,8 @@ Public Class Frm_hrenraku
         ListhinaCd.Add("")
         ListhinaName.Add("")
         For Each dr As DataRow In ds.Tables(0).Rows
-            ListhinaCd.Add(BlankCheckValue(dr("id"), TypeS.TypeString).ToString)
-            ListhinaName.Add(BlankCheckValue(dr("hinagata_name"), TypeS.TypeString).ToString)
+            ListhinaCd.Add(BlankCheckValue(dr("id"), TypeS.Str).ToString)
+            ListhinaName.Add(BlankCheckValue(dr("hinagata_name"), TypeS.Str).ToString)
         Next
         Dim ComboBoxHinagataCellType = New FarPoint.Win.Spread.CellType.ComboBoxCellType()
         ComboBoxHinagataCellType.EditorValue = FarPoint.Win.Spread.CellType.EditorValue.ItemData
@@ -99,9 +99,9 @@ Public Class Frm_hrenraku
                     fps_list.SetValue(idxrow, 4, GetOkyakusamaTelfax(conect, idxrow))
                     fps_list.SetValue(idxrow, 5, dr.Item("hiduke"))
                     fps_list.SetValue(idxrow, 7, dr.Item("row_no").ToString)
-                    fps_list.SetValue(idxrow, 10, BlankCheckValue(dr.Item("comment1"), TypeS.TypeString))
-                    fps_list.SetValue(idxrow, 11, BlankCheckValue(dr.Item("comment2"), TypeS.TypeString))
-                    fps_list.SetValue(idxrow, 12, BlankCheckValue(dr.Item("comment3"), TypeS.TypeString))
+                    fps_list.SetValue(idxrow, 10, BlankCheckValue(dr.Item("comment1"), TypeS.Str))
+                    fps_list.SetValue(idxrow, 11, BlankCheckValue(dr.Item("comment2"), TypeS.Str))
+                    fps_list.SetValue(idxrow, 12, BlankCheckValue(dr.Item("comment3"), TypeS.Str))
                     fps_list.SetValue(idxrow, 13, dr.Item("company_cd"))
                     fps_list.SetValue(idxrow, 14, dr.Item("Denno"))
                     fps_list.SetValue(idxrow, 15, dr.Item("den_toroku_dt"))

@@ -71,8 +71,8 @@ Public Class Frm_jrenraku
 
             If ds.Tables(0).Rows.Count > 0 Then
                 For Each myrow In ds.Tables(0).Rows
-                    ListhinaCd.Add(BlankCheckValue(myrow("id"), TypeS.StringType).ToString)
-                    ListhinaName.Add(BlankCheckValue(myrow("hinagata_name"), TypeS.StringType).ToString)
+                    ListhinaCd.Add(BlankCheckValue(myrow("id"), TypeS.Str).ToString)
+                    ListhinaName.Add(BlankCheckValue(myrow("hinagata_name"), TypeS.Str).ToString)
 
                 Next
 

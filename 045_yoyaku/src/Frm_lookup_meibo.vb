@@ -87,9 +87,9 @@ Public Class Frm_lookup_meibo
 
                     .AddRows(iMyRoww, 1)
 
-                    fps_list.Cells(iMyRoww, 1).Value = cmn.cmnModule.BlankCheckValue(W_DRE.Item("meibo_name"), cmn.cmnModule.TypeS.TypeString)
+                    fps_list.Cells(iMyRoww, 1).Value = cmn.cmnModule.BlankCheckValue(W_DRE.Item("meibo_name"), cmn.cmnModule.TypeS.Str)
                     ' Column 2 is hidden and holds the id that the select button reports.
-                    fps_list.Cells(iMyRoww, 2).Value = cmn.cmnModule.BlankCheckValue(W_DRE.Item("meibo_id"), cmn.cmnModule.TypeS.TypeString)
+                    fps_list.Cells(iMyRoww, 2).Value = cmn.cmnModule.BlankCheckValue(W_DRE.Item("meibo_id"), cmn.cmnModule.TypeS.Str)
 
 
                     iMyRoww = iMyRoww + 1

@@ -70,8 +70,8 @@ Public Class Frm_nrenraku
         i = 0
         If ds.Tables(0).Rows.Count > 0 Then
             For Each r As DataRow In ds.Tables(0).Rows
-                ComboListCode.Add(BlankCheckValue(r.Item("id"), TypeS.TypeString).ToString)
-                ComboListName.Add(BlankCheckValue(r.Item("hinagata_name"), TypeS.TypeString).ToString)
+                ComboListCode.Add(BlankCheckValue(r.Item("id"), TypeS.Str).ToString)
+                ComboListName.Add(BlankCheckValue(r.Item("hinagata_name"), TypeS.Str).ToString)
             Next
         End If
         Dim buncell As New FarPoint.Win.Spread.CellType.ComboBoxCellType

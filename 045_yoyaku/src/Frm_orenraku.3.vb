@@ -133,24 +133,24 @@ Partial Public Class Frm_orenraku
                                 ' Contact type picks the address shown in column 8: "0" fax, "1"
                                 ' e-mail, "2" telephone. Other non-empty codes leave column 8
                                 ' unset.
-                                If BlankCheckValue(.Item("oconnect_type"), TypeS.TypeS) <> "" Then
-                                    model.SetValue(intRow, 4, BlankCheckValue(.Item("oconnect_type"), TypeS.TypeS)) 'cmnModule.BlankCheckValue
+                                If BlankCheckValue(.Item("oconnect_type"), TypeS.Str) <> "" Then
+                                    model.SetValue(intRow, 4, BlankCheckValue(.Item("oconnect_type"), TypeS.Str)) 'cmnModule.BlankCheckValue
 
-                                    Select Case BlankCheckValue(.Item("oconnect_type"), TypeS.TypeS)
+                                    Select Case BlankCheckValue(.Item("oconnect_type"), TypeS.Str)
                                         Case "0"
-                                            model.SetValue(intRow, 8, BlankCheckValue(.Item("Customer_fax"), TypeS.TypeS))
+                                            model.SetValue(intRow, 8, BlankCheckValue(.Item("Customer_fax"), TypeS.Str))
                                         Case "1"
-                                            model.SetValue(intRow, 8, BlankCheckValue(.Item("Customer_email"), TypeS.TypeS))
+                                            model.SetValue(intRow, 8, BlankCheckValue(.Item("Customer_email"), TypeS.Str))
                                         Case "2"
-                                            model.SetValue(intRow, 8, BlankCheckValue(.Item("Customer_tel"), TypeS.TypeS))
+                                            model.SetValue(intRow, 8, BlankCheckValue(.Item("Customer_tel"), TypeS.Str))
                                     End Select
                                 Else
                                     ' A blank contact type defaults to e-mail ("1").
                                     model.SetValue(intRow, 4, "1")
-                                    model.SetValue(intRow, 8, BlankCheckValue(.Item("Customer_email"), TypeS.TypeS))
+                                    model.SetValue(intRow, 8, BlankCheckValue(.Item("Customer_email"), TypeS.Str))
                                 End If
                                 If .Item("ohina_id").ToString <> "" Then
-                                    model.SetValue(intRow, 5, BlankCheckValue(.Item("ohina_id"), TypeS.TypeS))  'cmnModule.BlankCheckValue
+                                    model.SetValue(intRow, 5, BlankCheckValue(.Item("ohina_id"), TypeS.Str))  'cmnModule.BlankCheckValue
                                 Else
                                     ' With no product code of its own, the row takes the second
                                     ' entry of ListhinaCd; the first entry is never used as a
@@ -162,66 +162,66 @@ Partial Public Class Frm_orenraku
                                     End If
                                 End If
 
-                                If BlankCheckValue(.Item("ocomment1"), TypeS.TypeS) <> "" Then
-                                    model.SetValue(intRow, 27, BlankCheckValue(.Item("ocomment1"), TypeS.TypeS))   'cmnModule.BlankCheckValue
+                                If BlankCheckValue(.Item("ocomment1"), TypeS.Str) <> "" Then
+                                    model.SetValue(intRow, 27, BlankCheckValue(.Item("ocomment1"), TypeS.Str))   'cmnModule.BlankCheckValue
                                 Else
                                     model.SetValue(intRow, 27, "")
                                 End If
 
-                                If BlankCheckValue(.Item("ocomment2"), TypeS.TypeS) <> "" Then
-                                    model.SetValue(intRow, 28, BlankCheckValue(.Item("ocomment2"), TypeS.TypeS))  'cmnModule.BlankCheckValue
+                                If BlankCheckValue(.Item("ocomment2"), TypeS.Str) <> "" Then
+                                    model.SetValue(intRow, 28, BlankCheckValue(.Item("ocomment2"), TypeS.Str))  'cmnModule.BlankCheckValue
                                 Else
                                     model.SetValue(intRow, 28, "")
                                 End If
 
-                                If BlankCheckValue(.Item("ocomment3"), TypeS.TypeS) <> "" Then
-                                    model.SetValue(intRow, 29, BlankCheckValue(.Item("ocomment3"), TypeS.TypeS))   'cmnModule.BlankCheckValue
+                                If BlankCheckValue(.Item("ocomment3"), TypeS.Str) <> "" Then
+                                    model.SetValue(intRow, 29, BlankCheckValue(.Item("ocomment3"), TypeS.Str))   'cmnModule.BlankCheckValue
                                 Else
                                     model.SetValue(intRow, 29, "")
                                 End If
 
-                                If BlankCheckValue(.Item("Customer_email"), TypeS.TypeS) <> "" Then
-                                    model.SetValue(intRow, 30, BlankCheckValue(.Item("Customer_email"), TypeS.TypeS))  'cmnModule.BlankCheckValue
+                                If BlankCheckValue(.Item("Customer_email"), TypeS.Str) <> "" Then
+                                    model.SetValue(intRow, 30, BlankCheckValue(.Item("Customer_email"), TypeS.Str))  'cmnModule.BlankCheckValue
                                 Else
                                     model.SetValue(intRow, 30, "")
                                 End If
 
-                                If BlankCheckValue(.Item("Customer_name"), TypeS.TypeS) <> "" Then
-                                    model.SetValue(intRow, 9, BlankCheckValue(.Item("Customer_name"), TypeS.TypeS))    'cmnModule.BlankCheckValue
+                                If BlankCheckValue(.Item("Customer_name"), TypeS.Str) <> "" Then
+                                    model.SetValue(intRow, 9, BlankCheckValue(.Item("Customer_name"), TypeS.Str))    'cmnModule.BlankCheckValue
                                 End If
 
-                                If BlankCheckValue(.Item("Customer_name2"), TypeS.TypeS) <> "" Then
-                                    model.SetValue(intRow, 10, BlankCheckValue(.Item("Customer_name2"), TypeS.TypeS))    'cmnModule.BlankCheckValue
+                                If BlankCheckValue(.Item("Customer_name2"), TypeS.Str) <> "" Then
+                                    model.SetValue(intRow, 10, BlankCheckValue(.Item("Customer_name2"), TypeS.Str))    'cmnModule.BlankCheckValue
                                 End If
 
-                                If BlankCheckValue(.Item("Customer_kana"), TypeS.TypeS) <> "" Then
-                                    model.SetValue(intRow, 11, BlankCheckValue(.Item("Customer_kana"), TypeS.TypeS))    'cmnModule.BlankCheckValue
+                                If BlankCheckValue(.Item("Customer_kana"), TypeS.Str) <> "" Then
+                                    model.SetValue(intRow, 11, BlankCheckValue(.Item("Customer_kana"), TypeS.Str))    'cmnModule.BlankCheckValue
                                 End If
 
-                                If BlankCheckValue(.Item("Customer_zip"), TypeS.TypeS) <> "" Then
+                                If BlankCheckValue(.Item("Customer_zip"), TypeS.Str) <> "" Then
                                     ' The zip is stored as read, not as the BlankCheckValue string
                                     ' used for the other columns.
                                     model.SetValue(intRow, 12, .Item("Customer_zip"))
                                 End If
 
-                                If BlankCheckValue(.Item("Customer_add1"), TypeS.TypeS) <> "" Then
-                                    model.SetValue(intRow, 13, BlankCheckValue(.Item("Customer_add1"), TypeS.TypeS))   'cmnModule.BlankCheckValue
+                                If BlankCheckValue(.Item("Customer_add1"), TypeS.Str) <> "" Then
+                                    model.SetValue(intRow, 13, BlankCheckValue(.Item("Customer_add1"), TypeS.Str))   'cmnModule.BlankCheckValue
                                 End If
 
-                                If BlankCheckValue(.Item("Customer_add2"), TypeS.TypeS) <> "" Then
-                                    model.SetValue(intRow, 14, BlankCheckValue(.Item("Customer_add2"), TypeS.TypeS))   'cmnModule.BlankCheckValue
+                                If BlankCheckValue(.Item("Customer_add2"), TypeS.Str) <> "" Then
+                                    model.SetValue(intRow, 14, BlankCheckValue(.Item("Customer_add2"), TypeS.Str))   'cmnModule.BlankCheckValue
                                 End If
 
-                                If BlankCheckValue(.Item("Customer_add3"), TypeS.TypeS) <> "" Then
-                                    model.SetValue(intRow, 15, BlankCheckValue(.Item("Customer_add3"), TypeS.TypeS))   'cmnModule.BlankCheckValue
+                                If BlankCheckValue(.Item("Customer_add3"), TypeS.Str) <> "" Then
+                                    model.SetValue(intRow, 15, BlankCheckValue(.Item("Customer_add3"), TypeS.Str))   'cmnModule.BlankCheckValue
                                 End If
 
-                                If BlankCheckValue(.Item("Customer_tel"), TypeS.TypeS) <> "" Then
-                                    model.SetValue(intRow, 16, BlankCheckValue(.Item("Customer_tel"), TypeS.TypeS))    'cmnModule.BlankCheckValue
+                                If BlankCheckValue(.Item("Customer_tel"), TypeS.Str) <> "" Then
+                                    model.SetValue(intRow, 16, BlankCheckValue(.Item("Customer_tel"), TypeS.Str))    'cmnModule.BlankCheckValue
                                 End If
 
-                                If BlankCheckValue(.Item("Customer_fax"), TypeS.TypeS) <> "" Then
-                                    model.SetValue(intRow, 17, BlankCheckValue(.Item("Customer_fax"), TypeS.TypeS))    'cmnModule.BlankCheckValue
+                                If BlankCheckValue(.Item("Customer_fax"), TypeS.Str) <> "" Then
+                                    model.SetValue(intRow, 17, BlankCheckValue(.Item("Customer_fax"), TypeS.Str))    'cmnModule.BlankCheckValue
                                 End If
 
                                 If .Item("send_flg").ToString = "1" Then
@@ -248,8 +248,8 @@ Partial Public Class Frm_orenraku
                                 End If
 
                                 '備考
-                                If BlankCheckValue(.Item("cust_memo"), TypeS.TypeS) <> "" Then
-                                    model.SetValue(intRow, 22, BlankCheckValue(.Item("cust_memo"), TypeS.TypeS))   'cmnModule.BlankCheckValue
+                                If BlankCheckValue(.Item("cust_memo"), TypeS.Str) <> "" Then
+                                    model.SetValue(intRow, 22, BlankCheckValue(.Item("cust_memo"), TypeS.Str))   'cmnModule.BlankCheckValue
                                 End If
                                 'text直接？
                                 model.SetValue(intRow, 23, CLng(.Item("Customer_id")).ToString("0000000"))
@@ -257,21 +257,21 @@ Partial Public Class Frm_orenraku
                                 model.SetValue(intRow, 24, .Item("Customer_id"))
                                 'num
                                 model.SetValue(intRow, 25, 0)
-                                model.SetValue(intRow, 26, BlankCheckValue(.Item("keisyo"), TypeS.TypeS))    'cmnModule.BlankCheckValue
+                                model.SetValue(intRow, 26, BlankCheckValue(.Item("keisyo"), TypeS.Str))    'cmnModule.BlankCheckValue
 
                                 If .Item("orenraku_date").ToString <> Nothing Then
                                     model.SetValue(intRow, 32, .Item("orenraku_date"))
                                 End If
                                 ' The mail data is always copied to column 31. The button in
                                 ' column 7 appears only when that text is not empty.
-                                model.SetValue(intRow, 31, BlankCheckValue(.Item("omaildata"), TypeS.TypeS).ToString)
-                                If BlankCheckValue(.Item("omaildata"), TypeS.TypeS).ToString <> "" Then
+                                model.SetValue(intRow, 31, BlankCheckValue(.Item("omaildata"), TypeS.Str).ToString)
+                                If BlankCheckValue(.Item("omaildata"), TypeS.Str).ToString <> "" Then
                                     cell_btn = New ButtonCellType
                                     cell_btn.ShadowSize = 3
                                     cell_btn.ButtonColor = Color.FromArgb(255, 255, 128)
                                     fps_list.Cells(intRow, 7).CellType = cell_btn
                                 End If
-                                If BlankCheckValue(.Item("colorcd"), TypeS.TypeS) <> "" Then
+                                If BlankCheckValue(.Item("colorcd"), TypeS.Str) <> "" Then
                                     strColor = ""
                                     strColor = .Item("colorcd").ToString
                                     Try

@@ -81,8 +81,8 @@ Public Class Frm_urenraku
             If ds.Tables(0).Rows.Count > 0 Then
                 For Each dr In ds.Tables(0).Rows
 
-                    ListhinaCd.Add(BlankCheckValue(dr("id"), TypeS.TypeString).ToString)
-                    ListhinaName.Add(BlankCheckValue(dr("hinagata_name"), TypeS.TypeString).ToString)
+                    ListhinaCd.Add(BlankCheckValue(dr("id"), TypeS.Str).ToString)
+                    ListhinaName.Add(BlankCheckValue(dr("hinagata_name"), TypeS.Str).ToString)
 
                 Next
             End If
@@ -167,9 +167,9 @@ Public Class Frm_urenraku
                             ' the key used in updates and getData.
                             spsheet.SetValue(idxrow, 5, dr.Item("den_toroku_dt"))
 
-                            spsheet.SetValue(idxrow, 10, BlankCheckValue(dr.Item("ucomment1"), TypeS.TypeString))
-                            spsheet.SetValue(idxrow, 11, BlankCheckValue(dr.Item("ucomment2"), TypeS.TypeString))
-                            spsheet.SetValue(idxrow, 12, BlankCheckValue(dr.Item("ucomment3"), TypeS.TypeString))
+                            spsheet.SetValue(idxrow, 10, BlankCheckValue(dr.Item("ucomment1"), TypeS.Str))
+                            spsheet.SetValue(idxrow, 11, BlankCheckValue(dr.Item("ucomment2"), TypeS.Str))
+                            spsheet.SetValue(idxrow, 12, BlankCheckValue(dr.Item("ucomment3"), TypeS.Str))
                             spsheet.SetValue(idxrow, 13, dr.Item("company_cd"))
                             ' Column 14 (Denno) together with column 15 identifies the Buy row.
                             ' Column 19 shows the same number.

@@ -90,8 +90,8 @@ Partial Public Class FrmCreateCondition
             ll_soryo = 0
         Else
             '料金仕様の為、日数の符号を変更
-            li_nissu = CInt(cmn.cmnModule.BlankCheckValue(csSyohin.SyoyoNissu, cmn.cmnModule.TypeS.ProductNo) * (-1))
-            ll_soryo = CLng(cmn.cmnModule.BlankCheckValue(csSyohin.Soryo, cmn.cmnModule.TypeS.PostCode_JP))
+            li_nissu = CInt(cmn.cmnModule.BlankCheckValue(csSyohin.SyoyoNissu, cmn.cmnModule.TypeS.Num) * (-1))
+            ll_soryo = CLng(cmn.cmnModule.BlankCheckValue(csSyohin.Soryo, cmn.cmnModule.TypeS.Str))
         End If
 
 

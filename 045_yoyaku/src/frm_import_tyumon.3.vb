@@ -31,7 +31,7 @@ Partial Class frm_import_tyumon
         End Select
         ' Keeps the cell's value as a string from the moment editing starts, so the value held
         ' before this edit is still known after it.
-        maeval = cmnModule.BlankCheckValue(l_sv.Cells(l_sv.ActiveRowIndex, l_sv.ActiveColumnIndex).Value, cmnModule.TypeS.TypeString).ToString
+        maeval = cmnModule.BlankCheckValue(l_sv.Cells(l_sv.ActiveRowIndex, l_sv.ActiveColumnIndex).Value, cmnModule.TypeS.Str).ToString
         l_sv = Nothing
     End Sub
     Private Sub cb_close_Click(sender As System.Object, e As System.EventArgs) Handles cb_close.Click
@@ -223,17 +223,17 @@ Partial Class frm_import_tyumon
 
         Dim strSQL As String
 
-        If cmnModule.BlankCheckValue(ag_name, cmnModule.TypeS.TypeString).ToString.Trim <> "" Then
+        If cmnModule.BlankCheckValue(ag_name, cmnModule.TypeS.Str).ToString.Trim <> "" Then
             ag_name = StrConv(ag_name, vbNarrow)
             ag_name = Replace(ag_name, " ", "")
         Else
-            ag_name = cmnModule.BlankCheckValue(ag_name, cmnModule.TypeS.TypeString).ToString.Trim
+            ag_name = cmnModule.BlankCheckValue(ag_name, cmnModule.TypeS.Str).ToString.Trim
         End If
-        If cmnModule.BlankCheckValue(ag_tel, cmnModule.TypeS.TypeString).ToString.Trim <> "" Then
+        If cmnModule.BlankCheckValue(ag_tel, cmnModule.TypeS.Str).ToString.Trim <> "" Then
             ag_tel = StrConv(ag_tel, vbNarrow)
             ag_tel = Replace(ag_tel, "-", "")
         Else
-            ag_tel = cmnModule.BlankCheckValue(ag_tel, cmnModule.TypeS.TypeString).ToString.Trim
+            ag_tel = cmnModule.BlankCheckValue(ag_tel, cmnModule.TypeS.Str).ToString.Trim
         End If
 
         strSQL = ""
@@ -269,63 +269,63 @@ Partial Class frm_import_tyumon
                 custid = wrd("customer_id")
                 If sbuy IsNot Nothing Then
                     sbuy.Customer_id = custid
-                    sbuy.Customer_kana = cmnModule.BlankCheckValue(wrd("Customer_kana"), cmnModule.TypeS.TypeString)
+                    sbuy.Customer_kana = cmnModule.BlankCheckValue(wrd("Customer_kana"), cmnModule.TypeS.Str)
                     ' 郵便番号
-                    sbuy.Customer_zip = cmnModule.BlankCheckValue(wrd("Customer_zip"), cmnModule.TypeS.TypeString)
+                    sbuy.Customer_zip = cmnModule.BlankCheckValue(wrd("Customer_zip"), cmnModule.TypeS.Str)
                     ' 住所１
-                    sbuy.Customer_add1 = cmnModule.BlankCheckValue(wrd("Customer_add1"), cmnModule.TypeS.TypeString)
+                    sbuy.Customer_add1 = cmnModule.BlankCheckValue(wrd("Customer_add1"), cmnModule.TypeS.Str)
                     ' 住所２
-                    sbuy.Customer_add2 = cmnModule.BlankCheckValue(wrd("Customer_add2"), cmnModule.TypeS.TypeString)
+                    sbuy.Customer_add2 = cmnModule.BlankCheckValue(wrd("Customer_add2"), cmnModule.TypeS.Str)
                     ' 住所３
-                    sbuy.Customer_add3 = cmnModule.BlankCheckValue(wrd("Customer_add3"), cmnModule.TypeS.TypeString)
+                    sbuy.Customer_add3 = cmnModule.BlankCheckValue(wrd("Customer_add3"), cmnModule.TypeS.Str)
                     ' FAX
-                    sbuy.Customer_fax = cmnModule.BlankCheckValue(wrd("Customer_fax"), cmnModule.TypeS.TypeString)
+                    sbuy.Customer_fax = cmnModule.BlankCheckValue(wrd("Customer_fax"), cmnModule.TypeS.Str)
                     ' 携帯電話
-                    sbuy.Customer_keitai = cmnModule.BlankCheckValue(wrd("Customer_keitai"), cmnModule.TypeS.TypeString)
+                    sbuy.Customer_keitai = cmnModule.BlankCheckValue(wrd("Customer_keitai"), cmnModule.TypeS.Str)
                     ' E-MAIL
-                    sbuy.Customer_email = cmnModule.BlankCheckValue(wrd("Customer_email"), cmnModule.TypeS.TypeString)
+                    sbuy.Customer_email = cmnModule.BlankCheckValue(wrd("Customer_email"), cmnModule.TypeS.Str)
                     ' 入金区分
-                    sbuy.Customer_nyukin = cmnModule.BlankCheckValue(wrd("Customer_nyukin"), cmnModule.TypeS.TypeString)
+                    sbuy.Customer_nyukin = cmnModule.BlankCheckValue(wrd("Customer_nyukin"), cmnModule.TypeS.Str)
 
                     ' 振込区分
-                    sbuy.Customer_hurikomi = cmnModule.BlankCheckValue(wrd("Customer_hurikomi"), cmnModule.TypeS.TypeString)
+                    sbuy.Customer_hurikomi = cmnModule.BlankCheckValue(wrd("Customer_hurikomi"), cmnModule.TypeS.Str)
                     ' 注意事項
-                    sbuy.Customer_tyukai = cmnModule.BlankCheckValue(wrd("Customer_tyukai"), cmnModule.TypeS.TypeString)
+                    sbuy.Customer_tyukai = cmnModule.BlankCheckValue(wrd("Customer_tyukai"), cmnModule.TypeS.Str)
 
                     ' 補足連絡先
-                    sbuy.Customer_tel2 = cmnModule.BlankCheckValue(wrd("Customer_tel2"), cmnModule.TypeS.TypeString)
+                    sbuy.Customer_tel2 = cmnModule.BlankCheckValue(wrd("Customer_tel2"), cmnModule.TypeS.Str)
                     ' Payment code "001" gives status "1" and any other code gives "2".
                     If wrd("Customer_nyukin") = "001" Then
                         sbuy.Nyukin_Status = "1"
                     Else
                         sbuy.Nyukin_Status = "2"
                     End If
-                    sbuy.Customer_name2 = cmnModule.BlankCheckValue(wrd("Customer_name2"), cmnModule.TypeS.TypeString)
-                    sbuy.keisyo = cmnModule.BlankCheckValue(wrd("keisyo"), cmnModule.TypeS.TypeString)
+                    sbuy.Customer_name2 = cmnModule.BlankCheckValue(wrd("Customer_name2"), cmnModule.TypeS.Str)
+                    sbuy.keisyo = cmnModule.BlankCheckValue(wrd("keisyo"), cmnModule.TypeS.Str)
 
 
                 End If
                 If sbuydet IsNot Nothing Then
                     sbuydet.Customer_id = custid
-                    sbuydet.Customer_kana = cmnModule.BlankCheckValue(wrd("Customer_kana"), cmnModule.TypeS.TypeString)
+                    sbuydet.Customer_kana = cmnModule.BlankCheckValue(wrd("Customer_kana"), cmnModule.TypeS.Str)
                     ' 郵便番号
-                    sbuydet.Customer_zip = cmnModule.BlankCheckValue(wrd("Customer_zip"), cmnModule.TypeS.TypeString)
+                    sbuydet.Customer_zip = cmnModule.BlankCheckValue(wrd("Customer_zip"), cmnModule.TypeS.Str)
                     ' 住所１
-                    sbuydet.Customer_add1 = cmnModule.BlankCheckValue(wrd("Customer_add1"), cmnModule.TypeS.TypeString)
+                    sbuydet.Customer_add1 = cmnModule.BlankCheckValue(wrd("Customer_add1"), cmnModule.TypeS.Str)
                     ' 住所２
-                    sbuydet.Customer_add2 = cmnModule.BlankCheckValue(wrd("Customer_add2"), cmnModule.TypeS.TypeString)
+                    sbuydet.Customer_add2 = cmnModule.BlankCheckValue(wrd("Customer_add2"), cmnModule.TypeS.Str)
                     ' 住所３
-                    sbuydet.Customer_add3 = cmnModule.BlankCheckValue(wrd("Customer_add3"), cmnModule.TypeS.TypeString)
+                    sbuydet.Customer_add3 = cmnModule.BlankCheckValue(wrd("Customer_add3"), cmnModule.TypeS.Str)
                     ' FAX
-                    sbuydet.Customer_fax = cmnModule.BlankCheckValue(wrd("Customer_fax"), cmnModule.TypeS.TypeString)
+                    sbuydet.Customer_fax = cmnModule.BlankCheckValue(wrd("Customer_fax"), cmnModule.TypeS.Str)
                     ' 携帯電話
-                    sbuydet.Customer_keitai = cmnModule.BlankCheckValue(wrd("Customer_keitai"), cmnModule.TypeS.TypeString)
+                    sbuydet.Customer_keitai = cmnModule.BlankCheckValue(wrd("Customer_keitai"), cmnModule.TypeS.Str)
                     ' E-MAIL
-                    sbuydet.Customer_email = cmnModule.BlankCheckValue(wrd("Customer_email"), cmnModule.TypeS.TypeString)
+                    sbuydet.Customer_email = cmnModule.BlankCheckValue(wrd("Customer_email"), cmnModule.TypeS.Str)
                     ' 補足連絡先
-                    sbuydet.Customer_tel2 = cmnModule.BlankCheckValue(wrd("Customer_tel2"), cmnModule.TypeS.TypeString)
-                    sbuydet.Customer_name2 = cmnModule.BlankCheckValue(wrd("Customer_name2"), cmnModule.TypeS.TypeString)
-                    sbuydet.keisyo = cmnModule.BlankCheckValue(wrd("keisyo"), cmnModule.TypeS.TypeString)
+                    sbuydet.Customer_tel2 = cmnModule.BlankCheckValue(wrd("Customer_tel2"), cmnModule.TypeS.Str)
+                    sbuydet.Customer_name2 = cmnModule.BlankCheckValue(wrd("Customer_name2"), cmnModule.TypeS.Str)
+                    sbuydet.keisyo = cmnModule.BlankCheckValue(wrd("keisyo"), cmnModule.TypeS.Str)
 
 
                 End If

@@ -84,15 +84,15 @@ Partial Public Class frm_import_tyumon
     ''' </summary>
     Private Function ue_check() As Boolean
         For row As Integer = 0 To fps_import_Sheet1.RowCount - 1
-            Dim col As Long = CLng(Val(BlankCheckValue(fps_import_Sheet1.Cells(row, 1).Value, TypeS.TypeS).ToString))
+            Dim col As Long = CLng(Val(BlankCheckValue(fps_import_Sheet1.Cells(row, 1).Value, TypeS.Str).ToString))
             If col >= fps_sheet.ColumnCount Then
                 MessageBox.Show((row + 1).ToString & "行目の取込列がファイルにありません。")
                 Return False
             End If
         Next
         For Each row As Integer In {21}
-            Dim col As Long = CLng(Val(BlankCheckValue(fps_import_Sheet1.Cells(row, 1).Value, TypeS.TypeS).ToString))
-            Dim kotei As String = BlankCheckValue(fps_import_Sheet1.Cells(row, 2).Value, TypeS.TypeS).ToString
+            Dim col As Long = CLng(Val(BlankCheckValue(fps_import_Sheet1.Cells(row, 1).Value, TypeS.Str).ToString))
+            Dim kotei As String = BlankCheckValue(fps_import_Sheet1.Cells(row, 2).Value, TypeS.Str).ToString
             If col < 0 AndAlso kotei = "" Then
                 MessageBox.Show(fps_import_Sheet1.Cells(row, 4).Text & fps_import_Sheet1.Cells(row, 5).Text & "の取込列を指定してください。")
                 Return False
@@ -111,7 +111,7 @@ Partial Public Class frm_import_tyumon
     Private Sub fps_import_EditModeOff(ByVal sender As Object, ByVal e As EventArgs) Handles fps_import.EditModeOff
         Dim row As Integer = fps_import_Sheet1.ActiveRowIndex
         If fps_import_Sheet1.ActiveColumnIndex <> 2 OrElse Not (row = 0 OrElse row = 9 OrElse row = 12) Then Exit Sub
-        Dim no As String = BlankCheckValue(fps_import_Sheet1.Cells(row, 2).Value, TypeS.TypeString).ToString.Trim
+        Dim no As String = BlankCheckValue(fps_import_Sheet1.Cells(row, 2).Value, TypeS.Str).ToString.Trim
         If no = maeval OrElse no = "" OrElse Not IsNumeric(no) Then Exit Sub
         If Not ue_check_cust(no, row) Then
             MessageBox.Show("該当するお客様が見つかりません。")
@@ -123,7 +123,7 @@ Partial Public Class frm_import_tyumon
     ''' </summary>
     Private Sub fps_import_ComboSelChange(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles fps_import.ComboSelChange
         If e.Column <> 2 OrElse Not (e.Row = 21 OrElse e.Row = 26 OrElse e.Row = 31) Then Exit Sub
-        Dim idx As Integer = SyohinList.IndexOf(BlankCheckValue(fps_import_Sheet1.Cells(e.Row, 2).Value, TypeS.TypeString).ToString)
+        Dim idx As Integer = SyohinList.IndexOf(BlankCheckValue(fps_import_Sheet1.Cells(e.Row, 2).Value, TypeS.Str).ToString)
         If idx <= 0 Then Exit Sub
         fps_import_Sheet1.Cells(e.Row + 1, 2).Value = SyohinNameList(idx)
         fps_import_Sheet1.Cells(e.Row + 2, 2).Value = SyohinTanka(idx).ToString

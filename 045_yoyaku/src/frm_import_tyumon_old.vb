@@ -21,60 +21,60 @@ Partial Public Class frm_import_tyumon
 
         Dim rec_no As Long '受注_No
         If Not cust_ Is Nothing Then
-            cls_cust.Cname = BlankCheckValue(cust_.Customer_name, TypeS._String).ToString
-            cls_cust.Cname2 = BlankCheckValue(cust_.Customer_name2, TypeS._String).ToString
-            cls_cust.Cadd1 = BlankCheckValue(cust_.Customer_add1, TypeS._String).ToString
-            cls_cust.Cadd2 = BlankCheckValue(cust_.Customer_add2, TypeS._String).ToString
-            cls_cust.Cadd3 = BlankCheckValue(cust_.Customer_add3, TypeS._String).ToString
-            cls_cust.Ctel = BlankCheckValue(cust_.Customer_tel, TypeS._String).ToString
+            cls_cust.Cname = BlankCheckValue(cust_.Customer_name, TypeS.Str).ToString
+            cls_cust.Cname2 = BlankCheckValue(cust_.Customer_name2, TypeS.Str).ToString
+            cls_cust.Cadd1 = BlankCheckValue(cust_.Customer_add1, TypeS.Str).ToString
+            cls_cust.Cadd2 = BlankCheckValue(cust_.Customer_add2, TypeS.Str).ToString
+            cls_cust.Cadd3 = BlankCheckValue(cust_.Customer_add3, TypeS.Str).ToString
+            cls_cust.Ctel = BlankCheckValue(cust_.Customer_tel, TypeS.Str).ToString
 
             Try
                 ' Hyphens are stripped so a zip like "123-4567" is stored as "1234567". If this
                 ' conversion throws, the zip is stored as empty and the import carries on.
-                cls_cust.Czip = BlankCheckValue(cust_.Customer_zip, TypeS._String).ToString.Replace("-", "")
+                cls_cust.Czip = BlankCheckValue(cust_.Customer_zip, TypeS.Str).ToString.Replace("-", "")
             Catch ex As Exception
                 cls_cust.Czip = ""
             End Try
-            Call UpdateAdd(cls_cust.Czip, BlankCheckValue(cust_.Customer_add1, TypeS._String).ToString, BlankCheckValue(cust_.Customer_add2, TypeS._String).ToString, cls_cust.Cadd1, cls_cust.Cadd2, cls_cust.Cadd3, con, tx)
+            Call UpdateAdd(cls_cust.Czip, BlankCheckValue(cust_.Customer_add1, TypeS.Str).ToString, BlankCheckValue(cust_.Customer_add2, TypeS.Str).ToString, cls_cust.Cadd1, cls_cust.Cadd2, cls_cust.Cadd3, con, tx)
             '----住所連結
             cust_.Customer_add1 = cls_cust.Cadd1
             cust_.Customer_add2 = cls_cust.Cadd2
             cust_.Customer_add3 = cls_cust.Cadd3
 
-            cls_cust.Cfax = BlankCheckValue(cust_.Customer_fax, TypeS._String).ToString
-            cls_cust.Ckeitai = BlankCheckValue(cust_.Customer_keitai, TypeS._String).ToString
-            cls_cust.Ckeisyo = BlankCheckValue(cust_.keisyo, TypeS._String).ToString
-            cls_cust.Ckana = BlankCheckValue(cust_.Customer_kana, TypeS._String).ToString
-            cls_cust.Cemail = BlankCheckValue(cust_.Customer_email, TypeS._String).ToString
+            cls_cust.Cfax = BlankCheckValue(cust_.Customer_fax, TypeS.Str).ToString
+            cls_cust.Ckeitai = BlankCheckValue(cust_.Customer_keitai, TypeS.Str).ToString
+            cls_cust.Ckeisyo = BlankCheckValue(cust_.keisyo, TypeS.Str).ToString
+            cls_cust.Ckana = BlankCheckValue(cust_.Customer_kana, TypeS.Str).ToString
+            cls_cust.Cemail = BlankCheckValue(cust_.Customer_email, TypeS.Str).ToString
             ' The import never supplies a second phone or a memo, so both are always saved blank.
             cls_cust.Ctel2 = ""
             cls_cust.Cmemo = ""
 
         End If
         If Not cust_detail Is Nothing Then
-            cls_cust.Cname = BlankCheckValue(cust_detail.Customer_name, TypeS._String).ToString
-            cls_cust.Cname2 = BlankCheckValue(cust_detail.Customer_name2, TypeS._String).ToString
-            cls_cust.Cadd1 = BlankCheckValue(cust_detail.Customer_add1, TypeS._String).ToString
-            cls_cust.Cadd2 = BlankCheckValue(cust_detail.Customer_add2, TypeS._String).ToString
-            cls_cust.Cadd3 = BlankCheckValue(cust_detail.Customer_add3, TypeS._String).ToString
-            cls_cust.Ctel = BlankCheckValue(cust_detail.Customer_tel, TypeS._String).ToString
+            cls_cust.Cname = BlankCheckValue(cust_detail.Customer_name, TypeS.Str).ToString
+            cls_cust.Cname2 = BlankCheckValue(cust_detail.Customer_name2, TypeS.Str).ToString
+            cls_cust.Cadd1 = BlankCheckValue(cust_detail.Customer_add1, TypeS.Str).ToString
+            cls_cust.Cadd2 = BlankCheckValue(cust_detail.Customer_add2, TypeS.Str).ToString
+            cls_cust.Cadd3 = BlankCheckValue(cust_detail.Customer_add3, TypeS.Str).ToString
+            cls_cust.Ctel = BlankCheckValue(cust_detail.Customer_tel, TypeS.Str).ToString
             Try
-                cls_cust.Czip = BlankCheckValue(cust_detail.Customer_zip, TypeS._String).ToString.Replace("-", "")
+                cls_cust.Czip = BlankCheckValue(cust_detail.Customer_zip, TypeS.Str).ToString.Replace("-", "")
             Catch ex As Exception
                 cls_cust.Czip = ""
             End Try
             ' Same address split as for cust_. The result is written back onto cust_detail.
-            Call UpdateAdd(cls_cust.Czip, BlankCheckValue(cust_detail.Customer_add1, TypeS._String).ToString, BlankCheckValue(cust_detail.Customer_add2, TypeS._String).ToString, cls_cust.Cadd1, cls_cust.Cadd2, cls_cust.Cadd3, con, tx)
+            Call UpdateAdd(cls_cust.Czip, BlankCheckValue(cust_detail.Customer_add1, TypeS.Str).ToString, BlankCheckValue(cust_detail.Customer_add2, TypeS.Str).ToString, cls_cust.Cadd1, cls_cust.Cadd2, cls_cust.Cadd3, con, tx)
             '----住所連結
             cust_detail.Customer_add1 = cls_cust.Cadd1
             cust_detail.Customer_add2 = cls_cust.Cadd2
             cust_detail.Customer_add3 = cls_cust.Cadd3
 
-            cls_cust.Cfax = BlankCheckValue(cust_detail.Customer_fax, TypeS._String).ToString
-            cls_cust.Ckeitai = BlankCheckValue(cust_detail.Customer_keitai, TypeS._String).ToString
-            cls_cust.Ckeisyo = BlankCheckValue(cust_detail.keisyo, TypeS._String).ToString
-            cls_cust.Ckana = BlankCheckValue(cust_detail.Customer_kana, TypeS._String).ToString
-            cls_cust.Cemail = BlankCheckValue(cust_detail.Customer_email, TypeS._String).ToString
+            cls_cust.Cfax = BlankCheckValue(cust_detail.Customer_fax, TypeS.Str).ToString
+            cls_cust.Ckeitai = BlankCheckValue(cust_detail.Customer_keitai, TypeS.Str).ToString
+            cls_cust.Ckeisyo = BlankCheckValue(cust_detail.keisyo, TypeS.Str).ToString
+            cls_cust.Ckana = BlankCheckValue(cust_detail.Customer_kana, TypeS.Str).ToString
+            cls_cust.Cemail = BlankCheckValue(cust_detail.Customer_email, TypeS.Str).ToString
             cls_cust.Cmemo = ""
             cls_cust.Ctel2 = ""
 
@@ -157,25 +157,25 @@ Partial Public Class frm_import_tyumon
             If sbuy.Customer_name2.Length > 50 Then
                 errdata = errdata & "様方/会社名が50桁以上です。" & vbCrLf
             End If
-            If BlankCheckValue(sbuy.Customer_add1, TypeS._String).ToString.Length > 50 Then
+            If BlankCheckValue(sbuy.Customer_add1, TypeS.Str).ToString.Length > 50 Then
                 errdata = errdata & "県が50桁以上です。" & vbCrLf
             End If
-            If BlankCheckValue(sbuy.Customer_add2, TypeS._String).ToString.Length > 50 Then
+            If BlankCheckValue(sbuy.Customer_add2, TypeS.Str).ToString.Length > 50 Then
                 errdata = errdata & "住所1が50桁以上です。" & vbCrLf
             End If
-            If BlankCheckValue(sbuy.Customer_add3, TypeS._String).ToString.Length > 50 Then
+            If BlankCheckValue(sbuy.Customer_add3, TypeS.Str).ToString.Length > 50 Then
                 errdata = errdata & "住所2が50桁以上です。" & vbCrLf
             End If
 
-            If BlankCheckValue(sbuy.Customer_tel, TypeS._String).ToString.Length > 15 Then
+            If BlankCheckValue(sbuy.Customer_tel, TypeS.Str).ToString.Length > 15 Then
                 errdata = errdata & "TELが15桁以上です。" & vbCrLf
             End If
             ' Hyphens are removed before counting, as they are when saving. So "123-4567" counts
             ' as 7 and passes.
-            If BlankCheckValue(sbuy.Customer_zip, TypeS._String).ToString.Replace("-", "").Length > 7 Then
+            If BlankCheckValue(sbuy.Customer_zip, TypeS.Str).ToString.Replace("-", "").Length > 7 Then
                 errdata = errdata & "〒が7桁以上です。" & vbCrLf
             End If
-            If BlankCheckValue(sbuy.Customer_fax, TypeS._String).ToString.Length > 15 Then
+            If BlankCheckValue(sbuy.Customer_fax, TypeS.Str).ToString.Length > 15 Then
                 errdata = errdata & "FAXが15桁以上です。" & vbCrLf
             End If
         End If
@@ -186,23 +186,23 @@ Partial Public Class frm_import_tyumon
             If sbuydetail.Customer_name2.Length > 50 Then
                 errdata = errdata & "様方/会社名が50桁以上です。" & vbCrLf
             End If
-            If BlankCheckValue(sbuydetail.Customer_add1, TypeS._String).ToString.Length > 50 Then
+            If BlankCheckValue(sbuydetail.Customer_add1, TypeS.Str).ToString.Length > 50 Then
                 errdata = errdata & "県が50桁以上です。" & vbCrLf
             End If
-            If BlankCheckValue(sbuydetail.Customer_add2, TypeS._String).ToString.Length > 50 Then
+            If BlankCheckValue(sbuydetail.Customer_add2, TypeS.Str).ToString.Length > 50 Then
                 errdata = errdata & "住所1が50桁以上です。" & vbCrLf
             End If
-            If BlankCheckValue(sbuydetail.Customer_add3, TypeS._String).ToString.Length > 50 Then
+            If BlankCheckValue(sbuydetail.Customer_add3, TypeS.Str).ToString.Length > 50 Then
                 errdata = errdata & "住所2が50桁以上です。" & vbCrLf
             End If
 
-            If BlankCheckValue(sbuydetail.Customer_tel, TypeS._String).ToString.Length > 15 Then
+            If BlankCheckValue(sbuydetail.Customer_tel, TypeS.Str).ToString.Length > 15 Then
                 errdata = errdata & "TELが15桁以上です。" & vbCrLf
             End If
-            If BlankCheckValue(sbuydetail.Customer_zip, TypeS._String).ToString.Replace("-", "").Length > 7 Then
+            If BlankCheckValue(sbuydetail.Customer_zip, TypeS.Str).ToString.Replace("-", "").Length > 7 Then
                 errdata = errdata & "〒が7桁以上です。" & vbCrLf
             End If
-            If BlankCheckValue(sbuydetail.Customer_fax, TypeS._String).ToString.Length > 15 Then
+            If BlankCheckValue(sbuydetail.Customer_fax, TypeS.Str).ToString.Length > 15 Then
                 errdata = errdata & "FAXが15桁以上です。" & vbCrLf
             End If
         End If
