@@ -434,30 +434,30 @@ namespace DRADETEC.Net
                     return false;
                 }
             }
-            foreach (List<MailData_Imap> list2 in dictionary.Values)
+            foreach (List<MailData_Imap> group in dictionary.Values)
             {
-                MailData_Imap data2 = list2[0];
-                ImapCommand item = data2.Mailbox.Connection.CommandFactory.CreateSelectCommand(data2.Mailbox);
-                ImapCommand sync = getCmd(list2.ToArray());
+                MailData_Imap first = group[0];
+                ImapCommand selectCmd = first.Mailbox.Connection.CommandFactory.CreateSelectCommand(first.Mailbox);
+                ImapCommand flagCmd = getCmd(group.ToArray());
                 // Each mailbox is selected right before its command, so the UIDs are read in that
                 // mailbox.
-                CommandSequence eventCmd = new CommandSequence(false, false, new ImapCommand[] { item, sync });
-                data2.Mailbox.Connection.Execute(eventCmd);
+                CommandSequence sequence = new CommandSequence(false, false, new ImapCommand[] { selectCmd, flagCmd });
+                first.Mailbox.Connection.Execute(sequence);
                 // Processing stops at the first failing group. Groups that ran earlier stay
                 // changed on the server.
-                if (sync.IsError)
+                if (flagCmd.IsError)
                 {
                     return false;
                 }
-                FlagCommandBase baseCmd = sync as FlagCommandBase;
+                FlagCommandBase baseCmd = flagCmd as FlagCommandBase;
                 if (baseCmd != null)
                 {
                     // The local flags are replaced with what the server returned. Results are
-                    // paired with mails by index, in the order of list2.
-                    for (int i = 0; i < list2.Count; i++)
+                    // paired with mails by index, in the order of the group.
+                    for (int i = 0; i < group.Count; i++)
                     {
-                        list2[i].flagList.Clear();
-                        list2[i].flagList.AddRange(baseCmd.ResultFlags[i]);
+                        group[i].flagList.Clear();
+                        group[i].flagList.AddRange(baseCmd.ResultFlags[i]);
                     }
                 }
             }
