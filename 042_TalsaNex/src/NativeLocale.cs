@@ -7,25 +7,24 @@ internal sealed class NativeLocale
     [DllImport("kernel32.dll", EntryPoint = "LCMapStringW", CharSet = CharSet.Unicode, ExactSpelling = true, SetLastError = true)]
     private static extern int LCMapString(uint locale, uint flags, [MarshalAs(UnmanagedType.LPTStr)] string source, int sourceLength, [MarshalAs(UnmanagedType.LPTStr)] StringBuilder destination, int destinationLength);
 
-    public static ushort PackSortKey(ushort primary, ushort secondary)
+    public static ushort MakeLangId(ushort primaryLanguage, ushort subLanguage)
     {
-        ushort shifted = (ushort)(secondary << 10);
-        return (ushort)(shifted | primary);
+        return (ushort)(subLanguage << 10 | primaryLanguage);
     }
 
-    public static uint PackLcid(ushort languageId, ushort sortId)
+    public static uint MakeLcid(ushort languageId, ushort sortId)
     {
         return (uint)sortId << 16 | languageId;
     }
 
     public static ushort DefaultLanguage
     {
-        get { return PackSortKey(0, 2); }
+        get { return MakeLangId(0, 2); }
     }
 
     public static uint DefaultLcid()
     {
-        return PackLcid(DefaultLanguage, 0);
+        return MakeLcid(DefaultLanguage, 0);
     }
 
     internal static string MapString(uint locale, uint flags, string source)
@@ -34,7 +33,7 @@ internal sealed class NativeLocale
         {
             return source;
         }
-        int length = LCMapString(locale, flags, source, source.Length, (StringBuilder)null, 0);
+        int length = LCMapString(locale, flags, source, source.Length, null, 0);
         if (length == 0)
         {
             throw new Exception(string.Format(Module.DecodeString("", 3), Marshal.GetLastWin32Error()));
