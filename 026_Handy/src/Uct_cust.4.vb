@@ -2,7 +2,7 @@ Imports GallaNo
 Partial Class Uct_cust
     Inherits System.Windows.Forms.UserControl
 
-#Region "checkE篡win"
+#Region "checkEdit"
 
     ''' <summary>
     ''' Compares each control's current value with the snapshot that CheckOrginal stored under the
@@ -20,28 +20,28 @@ Partial Class Uct_cust
                 Case "ExTextBox"
                     ' Requires LookupTable to hold an entry for this Name from CheckOrginal; the
                     ' comparison is against whatever value was stored there.
-                    If LookupTable.Item(CType(oCtrl, Object).name.ToString) <> oCtrl.text Then
+                    If LookupTable.Item(oCtrl.name.ToString) <> oCtrl.text Then
                         ' KenModFlg is set only when the changed ExTextBox has an empty Name, and
                         ' only just before returning False.
-                        If CType(oCtrl, Object).name.ToString = "" Then
+                        If oCtrl.name.ToString = "" Then
                             KenModFlg = True
                         End If
                         Return False
                     End If
                 Case "CheckBox", "GcCheckBox"
-                    If LookupTable.Item(CType(oCtrl, Object).name.ToString) <> oCtrl.checked Then Return False
+                    If LookupTable.Item(oCtrl.name.ToString) <> oCtrl.checked Then Return False
                 Case "RadioButton"
-                    If LookupTable.Item(CType(oCtrl, Object).name.ToString) <> oCtrl.checked Then Return False
+                    If LookupTable.Item(oCtrl.name.ToString) <> oCtrl.checked Then Return False
                 Case "ComboBox"
-                    If LookupTable.Item(CType(oCtrl, Object).name.ToString) <> oCtrl.SelectedIndex Then Return False
+                    If LookupTable.Item(oCtrl.name.ToString) <> oCtrl.SelectedIndex Then Return False
                 Case "Panel"
                     CheckEdit(oCtrl)
                 Case "GroupBox"
                     CheckEdit(oCtrl)
                 Case "MaskedTextBox"
-                    If LookupTable.Item(CType(oCtrl, Object).name.ToString) <> oCtrl.text Then Return False
+                    If LookupTable.Item(oCtrl.name.ToString) <> oCtrl.text Then Return False
                 Case "RichTextBox"
-                    If LookupTable.Item(CType(oCtrl, Object).name.ToString) <> oCtrl.text Then Return False
+                    If LookupTable.Item(oCtrl.name.ToString) <> oCtrl.text Then Return False
             End Select
         Next
         Return True
@@ -61,25 +61,25 @@ Partial Class Uct_cust
             Select Case sCtrlTyp
                 Case "ExTextBox"
                     If LookupTable.ContainsKey(oCtrl.name) = False Then
-                        LookupTable.Add(CType(oCtrl, Object).name.ToString, oCtrl.text)
+                        LookupTable.Add(oCtrl.name.ToString, oCtrl.text)
                     Else
                         LookupTable.Item(oCtrl.name) = oCtrl.text
                     End If
                 Case "CheckBox", "GcCheckBox"
                     If LookupTable.ContainsKey(oCtrl.name) = False Then
-                        LookupTable.Add(CType(oCtrl, Object).name.ToString, oCtrl.checked)
+                        LookupTable.Add(oCtrl.name.ToString, oCtrl.checked)
                     Else
                         LookupTable.Item(oCtrl.name) = oCtrl.checked
                     End If
                 Case "RadioButton"
                     If LookupTable.ContainsKey(oCtrl.name) = False Then
-                        LookupTable.Add(CType(oCtrl, Object).name.ToString, oCtrl.checked)
+                        LookupTable.Add(oCtrl.name.ToString, oCtrl.checked)
                     Else
                         LookupTable.Item(oCtrl.name) = oCtrl.checked
                     End If
                 Case "ComboBox"
                     If LookupTable.ContainsKey(oCtrl.name) = False Then
-                        LookupTable.Add(CType(oCtrl, Object).name.ToString, oCtrl.SelectedIndex)
+                        LookupTable.Add(oCtrl.name.ToString, oCtrl.SelectedIndex)
                     Else
                         LookupTable.Item(oCtrl.name) = oCtrl.SelectedIndex
                     End If
@@ -90,13 +90,13 @@ Partial Class Uct_cust
                     CheckOrginal(oCtrl)
                 Case "MaskedTextBox"
                     If LookupTable.ContainsKey(oCtrl.name) = False Then
-                        LookupTable.Add(CType(oCtrl, Object).name.ToString, oCtrl.text)
+                        LookupTable.Add(oCtrl.name.ToString, oCtrl.text)
                     Else
                         LookupTable.Item(oCtrl.name) = oCtrl.text
                     End If
                 Case "RichTextBox"
                     If LookupTable.ContainsKey(oCtrl.name) = False Then
-                        LookupTable.Add(CType(oCtrl, Object).name.ToString, oCtrl.text)
+                        LookupTable.Add(oCtrl.name.ToString, oCtrl.text)
                     Else
                         LookupTable.Item(oCtrl.name) = oCtrl.text
                     End If
