@@ -2153,24 +2153,24 @@ Public Class Cls_Tyumon
 
 
                         Case "seikyu_reg_dt"
-                            Dim ssss As String
+                            Dim ls_regdt As String
                             Try
 
                                 ' seikyu_reg_dt keeps its milliseconds. NULL or an unreadable
                                 ' value leaves it Nothing instead of "".
-                                ssss = Convert.ToDateTime(RecObj.Item(Member.Name)).ToString("yyyy/MM/dd HH:mm:ss:fff")
+                                ls_regdt = Convert.ToDateTime(RecObj.Item(Member.Name)).ToString("yyyy/MM/dd HH:mm:ss:fff")
                             Catch ex As Exception
-                                ssss = Nothing
+                                ls_regdt = Nothing
                             End Try
 
 
-                            field.SetValue(buy, ssss)
+                            field.SetValue(buy, ls_regdt)
 
                         Case Else
 
-                            Dim gdfg As String
-                            gdfg = RecObj.Item(Member.Name).ToString
-                            field.SetValue(buy, gdfg)
+                            Dim ls_value As String
+                            ls_value = RecObj.Item(Member.Name).ToString
+                            field.SetValue(buy, ls_value)
 
                     End Select
 
@@ -2368,20 +2368,20 @@ Public Class Cls_Tyumon
                     Select Case ls_chkfld
 
                         Case "seikyu_reg_dt"
-                            Dim ssss As String
+                            Dim ls_regdt As String
                             Try
 
-                                ssss = Convert.ToDateTime(RecObj.Item(Member.Name)).ToString("yyyy/MM/dd HH:mm:ss:fff")
+                                ls_regdt = Convert.ToDateTime(RecObj.Item(Member.Name)).ToString("yyyy/MM/dd HH:mm:ss:fff")
                             Catch ex As Exception
-                                ssss = Nothing
+                                ls_regdt = Nothing
                             End Try
 
-                            field.SetValue(buy, ssss)
+                            field.SetValue(buy, ls_regdt)
                         Case Else
 
-                            Dim gdfg As String
-                            gdfg = RecObj.Item(Member.Name).ToString
-                            field.SetValue(buy, gdfg)
+                            Dim ls_value As String
+                            ls_value = RecObj.Item(Member.Name).ToString
+                            field.SetValue(buy, ls_value)
 
                     End Select
 

@@ -312,7 +312,7 @@ Public Class Frm_sigai_sinai
         Dim ls_Ken As String
 
         li_Cnt = _List1.SelectedIndex
-        ls_Ken = CInt(CInt(Mid$(m_KenList(0, li_Cnt), 1, 2)))
+        ls_Ken = CInt(Mid$(m_KenList(0, li_Cnt), 1, 2))
 
         Get_City(ls_Ken, 1)
         Set_selectAdd()

@@ -291,7 +291,7 @@ Public Class FrmLookupSeikyu
                         '行追加
                         model.AddRows(i, 1)
                         Dim zip_str As String = ""
-                        Dim test As Long
+                        Dim ll_custid As Long
                         ' Each name cell is a button, and clicking it selects the row. The name
                         ' shows only as button text, which is why column 14 keeps a plain copy.
                         Dim sb_type As CellType.ButtonCellType = New CellType.ButtonCellType()
@@ -318,10 +318,10 @@ Public Class FrmLookupSeikyu
                         model.SetValue(i, 7, BlankCheckValue(rd_rn.Item("Customer_add3"), cmn.cmnModule.TypeS.Str))
                         model.SetValue(i, 8, BlankCheckValue(rd_rn.Item("Customer_fax"), cmn.cmnModule.TypeS.Str))
 
-                        test = CLng(rd_rn.Item("Customer_id"))
+                        ll_custid = CLng(rd_rn.Item("Customer_id"))
                         ' The padded value is for display only; 42 shows as "000042". The numeric
                         ' id goes to hidden column 13, which ue_select returns.
-                        model.SetValue(i, 9, test.ToString("000000"))
+                        model.SetValue(i, 9, ll_custid.ToString("000000"))
                         If rd_rn.Item("send_flg") = "1" Then
                             model.SetValue(i, 10, True)
                         Else
@@ -338,7 +338,7 @@ Public Class FrmLookupSeikyu
                             model.SetValue(i, 12, False)
                         End If
 
-                        model.SetValue(i, 13, test)
+                        model.SetValue(i, 13, ll_custid)
                         model.SetValue(i, 14, BlankCheckValue(rd_rn.Item("Customer_name"), cmn.cmnModule.TypeS.Str))
 
 

@@ -187,9 +187,6 @@ Public Class Frm_Preview_Free
             Exit Sub
         End If
 
-        Dim str As String = ""
-        Dim str2 As String = ""
-
         Dim tmp_top As Decimal = 0
         Dim tmp_left As Decimal = 0
 
