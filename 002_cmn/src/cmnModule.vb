@@ -20,7 +20,7 @@ Public Module cmnModule
 
     ''' <summary>Nothing, DBNull or "" become "" (string kind) or 0 (numeric kind); any other value comes back as it is (as text in the string kind).</summary>
     Public Function BlankCheckValue(ByVal value As Object, Optional ByVal kind As TypeSKind = TypeSKind.Str) As Object
-        Dim numeric As Boolean = (kind = 2 OrElse kind = 3)
+        Dim numeric As Boolean = (kind = TypeSKind.Num OrElse kind = 3)
         If value Is Nothing OrElse IsDBNull(value) OrElse (TypeOf value Is String AndAlso CStr(value) = "") Then
             If numeric Then Return 0
             Return ""

@@ -122,7 +122,7 @@ Public Class Cls_mailfilter
     End Function
 
     ''' <summary>A ticked field takes its fixed value, any other the value from the mail.</summary>
-    Private Function Val(col As String, Optional idx As Integer = 0) As String
+    Private Function FieldValue(col As String, Optional idx As Integer = 0) As String
         If Flg(col) = "1" Then Return Fixed(col)
         Return FromMail(col, idx)
     End Function
@@ -133,20 +133,20 @@ Public Class Cls_mailfilter
 
     Private Function MakeOrder(ByRef buy As str_buy, ByRef buydetail As List(Of str_buydetail), con As OleDbConnection, tx As OleDbTransaction) As Boolean
         Dim errdata As String = ""
-        Dim dentype As String = Val("dentype")
+        Dim dentype As String = FieldValue("dentype")
 
         '依頼主
         buy.company_cd = company
-        buy.Customer_name = Val("irai_name")
-        buy.Customer_kana = Val("irai_kana")
-        buy.Customer_zip = Narrow(Val("irai_zip")).Replace("-", "")
-        buy.Customer_add1 = Val("irai_add1")
-        buy.Customer_add2 = Val("irai_add2")
-        buy.Customer_name2 = Val("irai_name2")
-        buy.Customer_tel = Narrow(Val("irai_tel"))
-        buy.Customer_fax = Narrow(Val("irai_fax"))
-        buy.Customer_keitai = Narrow(Val("irai_keitai"))
-        buy.Customer_email = Narrow(Val("irai_mail"))
+        buy.Customer_name = FieldValue("irai_name")
+        buy.Customer_kana = FieldValue("irai_kana")
+        buy.Customer_zip = Narrow(FieldValue("irai_zip")).Replace("-", "")
+        buy.Customer_add1 = FieldValue("irai_add1")
+        buy.Customer_add2 = FieldValue("irai_add2")
+        buy.Customer_name2 = FieldValue("irai_name2")
+        buy.Customer_tel = Narrow(FieldValue("irai_tel"))
+        buy.Customer_fax = Narrow(FieldValue("irai_fax"))
+        buy.Customer_keitai = Narrow(FieldValue("irai_keitai"))
+        buy.Customer_email = Narrow(FieldValue("irai_mail"))
         buy.keisyo = "001"
         If Not Customer(Flg("irai_id"), "irai_id", buy, Nothing, dentype, con, tx) Then Return False
 
@@ -157,7 +157,7 @@ Public Class Cls_mailfilter
             Case "2"
                 buy.seikyu_cd = Fixed("seikyu_cd")
             Case "3"
-                Dim sname As String = Val("seikyu_name"), stel As String = Narrow(Val("seikyu_tel"))
+                Dim sname As String = FieldValue("seikyu_name"), stel As String = Narrow(FieldValue("seikyu_tel"))
                 Dim sid As String = ""
                 If def.CheckCustomer(company, sname, stel, sid, con, tx) = False Then
                     If def.ue_insert_cust(company, dentype, "3", con, tx, Nothing, Nothing, sid, sname, stel) = False Then Return False
@@ -187,23 +187,23 @@ Public Class Cls_mailfilter
             todoke.Customer_keitai = buy.Customer_keitai
             todoke.Customer_email = buy.Customer_email
         Else
-            todoke.Customer_name = Val("todoke_name")
-            todoke.Customer_kana = Val("todoke_kana")
-            todoke.Customer_zip = Narrow(Val("todoke_zip")).Replace("-", "")
-            todoke.Customer_add1 = Val("todoke_add1")
-            todoke.Customer_add2 = Val("todoke_add2")
-            todoke.Customer_name2 = Val("todoke_name2")
-            todoke.Customer_tel = Narrow(Val("todoke_tel"))
-            todoke.Customer_fax = Narrow(Val("todoke_fax"))
-            todoke.Customer_keitai = Narrow(Val("todoke_keitai"))
-            todoke.Customer_email = Narrow(Val("todoke_mail"))
+            todoke.Customer_name = FieldValue("todoke_name")
+            todoke.Customer_kana = FieldValue("todoke_kana")
+            todoke.Customer_zip = Narrow(FieldValue("todoke_zip")).Replace("-", "")
+            todoke.Customer_add1 = FieldValue("todoke_add1")
+            todoke.Customer_add2 = FieldValue("todoke_add2")
+            todoke.Customer_name2 = FieldValue("todoke_name2")
+            todoke.Customer_tel = Narrow(FieldValue("todoke_tel"))
+            todoke.Customer_fax = Narrow(FieldValue("todoke_fax"))
+            todoke.Customer_keitai = Narrow(FieldValue("todoke_keitai"))
+            todoke.Customer_email = Narrow(FieldValue("todoke_mail"))
             If Not Customer(Flg("todoke_id"), "todoke_id", Nothing, todoke, dentype, con, tx) Then Return False
         End If
         todoke.keisyo = "001"
         If def.CreateCombination(company, buy.Customer_id, todoke.Customer_id, con, tx) = False Then Return False
 
         '受付日
-        Dim uketuke As String = Val("uketuke_dt")
+        Dim uketuke As String = FieldValue("uketuke_dt")
         If IsDate(uketuke) Then
             buy.den_toroku_dt = CDate(uketuke).ToString("yyyy/MM/dd")
         Else
@@ -242,7 +242,7 @@ Public Class Cls_mailfilter
                 line = Detail(todoke, dentype, rowno)
                 buydetail.Add(line)
             End If
-            Dim cd As String = Narrow(Val("syohin_cd", i))
+            Dim cd As String = Narrow(FieldValue("syohin_cd", i))
             If cd = "" Then
                 cd = "998"
                 'CreateSyohin looks for 998 outside the transaction: once per order
@@ -259,7 +259,7 @@ Public Class Cls_mailfilter
             End If
             Dim sname As String = If(Flg("syohin_name") = "1", mname, If(Flg("syohin_name") = "2", Fixed("syohin_name"), FromMail("syohin_name", i)))
             Dim tanka As String = Narrow(If(Flg("syohin_tanka") = "1", mtanka, If(Flg("syohin_tanka") = "2", Fixed("syohin_tanka"), FromMail("syohin_tanka", i)))).Replace(",", "").Replace("円", "")
-            Dim su As String = Narrow(Val("syohin_su", i))
+            Dim su As String = Narrow(FieldValue("syohin_su", i))
             If su = "" Then su = "1"
             If tanka = "" Then tanka = "0"
             If Not IsNumeric(tanka) OrElse Not IsNumeric(su) Then
@@ -309,12 +309,12 @@ Public Class Cls_mailfilter
         d.row_no = rowno.ToString
         d.sort_no = rowno.ToString
         d.company_cd = company
-        Dim kibo As String = Val("kibo_dt")
+        Dim kibo As String = FieldValue("kibo_dt")
         If IsDate(kibo) Then d.haitatsu_kibo_dt = CDate(kibo).ToString("yyyy/MM/dd")
-        d.kibo_jikan = Val("kibo_jikan")
-        d.coolsoryo = Val("cool_kbn")
-        d.Soryo = Narrow(Val("soryo")).Replace(",", "").Replace("円", "")
-        d.tekiyo_cd = Val("tekiyo")
+        d.kibo_jikan = FieldValue("kibo_jikan")
+        d.coolsoryo = FieldValue("cool_kbn")
+        d.Soryo = Narrow(FieldValue("soryo")).Replace(",", "").Replace("円", "")
+        d.tekiyo_cd = FieldValue("tekiyo")
         If Flg("noshi") = "1" Then
             d.nosi = Fixed("noshi")
         ElseIf FromMail("noshi") <> "" Then
