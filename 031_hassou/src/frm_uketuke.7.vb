@@ -178,8 +178,7 @@ Partial Public Class frm_uketuke
                 '請求対象が受付である場合は即入金確定している 2016.02.10
                 Uc_header1.SetValue(0, "nyukin_kakutei_flg", "1")
                 buy_.nyukin_kakutei_flg = "1"
-                ' buy_ holds the date as a "yyyy/MM/dd" string, while the cell at 347 receives a
-                ' Date value.
+                ' buy_ and the snyukindt cell both take the date as a "yyyy/MM/dd" string.
                 buy_.snyukindt = Date.Today.ToString("yyyy/MM/dd")
                 Uc_header1.SetValue(0, "snyukindt", Date.Today.ToString("yyyy/MM/dd"))
                 Uc_header1.SetValue(0, "nyukin_name", ClsGloval.gs_nyukin) ' #7760　デフォルト設定値から取得するよう変更

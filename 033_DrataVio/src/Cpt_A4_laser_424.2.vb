@@ -145,7 +145,7 @@ Partial Public Class Cpt_A4_laser_424
             strBarCode = strBarCode.PadRight(14, " "c)
             strBarCode = strBarCode.Insert(5, "-")
             strBarCode = strBarCode.Insert(7, "-")
-            ' Removing the spaces strips the padding from step 125, so only the digits and the two
+            ' Removing the spaces strips the padding added above, so only the digits and the two
             ' hyphens are printed.
             strBarCode = strBarCode.Replace(" ", "")
             Denymd = BlankCheckValue(dr("toiawase"), cmn.cmnModule.TypeS.Str).ToString  'お問合せ番号
