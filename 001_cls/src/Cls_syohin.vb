@@ -183,10 +183,10 @@ Public Class Cls_syohin
         ' The ids are spliced into the SQL unquoted, so anything non-numeric becomes the literal
         ' null. Under standard SQL null comparison "customer_id = null" matches no row, and the
         ' lookup falls through to the next price.
-        If BlankCheckValue(is_seikyu, 0).ToString = "" OrElse Not IsNumeric(is_seikyu) Then
+        If BlankCheckValue(is_seikyu, TypeS.Str).ToString = "" OrElse Not IsNumeric(is_seikyu) Then
             is_seikyu = "null"
         End If
-        If BlankCheckValue(is_irai, 0).ToString = "" OrElse Not IsNumeric(is_irai) Then
+        If BlankCheckValue(is_irai, TypeS.Str).ToString = "" OrElse Not IsNumeric(is_irai) Then
             is_irai = "null"
         End If
 
@@ -286,18 +286,18 @@ Public Class Cls_syohin
                     End If
 
                     If dr.Item("okuri_print").ToString <> Nothing Then
-                        okuri_print_ = BlankCheckValue(dr.Item("okuri_print"), 0).ToString
+                        okuri_print_ = BlankCheckValue(dr.Item("okuri_print"), TypeS.Str).ToString
                     Else
                         okuri_print_ = ""
                     End If
 
                     If dr.Item("tani").ToString <> Nothing Then
-                        Tani_ = BlankCheckValue(dr.Item("tani"), 0).ToString
+                        Tani_ = BlankCheckValue(dr.Item("tani"), TypeS.Str).ToString
                     Else
                         Tani_ = ""
                     End If
                     If dr.Item("coolsoryo").ToString <> Nothing Then
-                        coolsoryokbn_ = BlankCheckValue(dr.Item("coolsoryo"), 0).ToString
+                        coolsoryokbn_ = BlankCheckValue(dr.Item("coolsoryo"), TypeS.Str).ToString
                         If coolsoryokbn_.Trim = "" Then
                             coolsoryokbn_ = "0"
                         End If
@@ -306,7 +306,7 @@ Public Class Cls_syohin
                     End If
 
                     If dr.Item("syodefdentype").ToString <> Nothing Then
-                        syodefdentype_ = BlankCheckValue(dr.Item("syodefdentype"), 0).ToString
+                        syodefdentype_ = BlankCheckValue(dr.Item("syodefdentype"), TypeS.Str).ToString
                         If syodefdentype_.Trim = "" Then
                             syodefdentype_ = ""
                         End If

@@ -83,43 +83,43 @@ Public Class Frm_nayose_detail
         For Each dr As DataRow In ds.Tables(0).Rows
             gvUnify.AddRows(rowNo, 1)
 
-            If BlankCheckValue(dr("検索対象外"), 0).ToString = "1" Then
+            If BlankCheckValue(dr("検索対象外"), TypeS.Str).ToString = "1" Then
                 gvUnify.Rows(rowNo).BackColor = Color.LightGreen
             Else
                 gvUnify.Rows(rowNo).ResetBackColor()
             End If
 
-            gvUnify.Cells(rowNo, 2).Value = BlankCheckValue(dr("お客様名"), 0).ToString
-            gvUnify.Cells(rowNo, 3).Value = BlankCheckValue(dr("お客様ｶﾅ"), 0).ToString
-            gvUnify.Cells(rowNo, 4).Value = BlankCheckValue(dr("郵便番号"), 0).ToString
-            gvUnify.Cells(rowNo, 5).Value = BlankCheckValue(dr("県"), 0).ToString
-            gvUnify.Cells(rowNo, 6).Value = BlankCheckValue(dr("住所1"), 0).ToString
-            gvUnify.Cells(rowNo, 7).Value = BlankCheckValue(dr("住所2"), 0).ToString
-            gvUnify.Cells(rowNo, 8).Value = BlankCheckValue(dr("会社様方"), 0).ToString
-            gvUnify.Cells(rowNo, 9).Value = BlankCheckValue(dr("電話番号"), 0).ToString
-            gvUnify.Cells(rowNo, 10).Value = BlankCheckValue(dr("FAX番号"), 0).ToString
-            gvUnify.Cells(rowNo, 11).Value = BlankCheckValue(dr("携帯番号"), 0).ToString
-            If BlankCheckValue(dr("依頼主区分"), 0).ToString = "1" Then
+            gvUnify.Cells(rowNo, 2).Value = BlankCheckValue(dr("お客様名"), TypeS.Str).ToString
+            gvUnify.Cells(rowNo, 3).Value = BlankCheckValue(dr("お客様ｶﾅ"), TypeS.Str).ToString
+            gvUnify.Cells(rowNo, 4).Value = BlankCheckValue(dr("郵便番号"), TypeS.Str).ToString
+            gvUnify.Cells(rowNo, 5).Value = BlankCheckValue(dr("県"), TypeS.Str).ToString
+            gvUnify.Cells(rowNo, 6).Value = BlankCheckValue(dr("住所1"), TypeS.Str).ToString
+            gvUnify.Cells(rowNo, 7).Value = BlankCheckValue(dr("住所2"), TypeS.Str).ToString
+            gvUnify.Cells(rowNo, 8).Value = BlankCheckValue(dr("会社様方"), TypeS.Str).ToString
+            gvUnify.Cells(rowNo, 9).Value = BlankCheckValue(dr("電話番号"), TypeS.Str).ToString
+            gvUnify.Cells(rowNo, 10).Value = BlankCheckValue(dr("FAX番号"), TypeS.Str).ToString
+            gvUnify.Cells(rowNo, 11).Value = BlankCheckValue(dr("携帯番号"), TypeS.Str).ToString
+            If BlankCheckValue(dr("依頼主区分"), TypeS.Str).ToString = "1" Then
                 gvUnify.Cells(rowNo, 12).Value = True
             Else
                 gvUnify.Cells(rowNo, 12).Value = False
             End If
-            If BlankCheckValue(dr("届け先区分"), 0).ToString = "1" Then
+            If BlankCheckValue(dr("届け先区分"), TypeS.Str).ToString = "1" Then
                 gvUnify.Cells(rowNo, 13).Value = True
             Else
                 gvUnify.Cells(rowNo, 13).Value = False
             End If
-            If BlankCheckValue(dr("請求先区分"), 0).ToString = "1" Then
+            If BlankCheckValue(dr("請求先区分"), TypeS.Str).ToString = "1" Then
                 gvUnify.Cells(rowNo, 14).Value = True
             Else
                 gvUnify.Cells(rowNo, 14).Value = False
             End If
-            gvUnify.Cells(rowNo, 15).Value = BlankCheckValue(dr("お客様番号"), 0).ToString
-            gvUnify.Cells(rowNo, 16).Value = BlankCheckValue(ClsGloval.gs_company, 0).ToString
+            gvUnify.Cells(rowNo, 15).Value = BlankCheckValue(dr("お客様番号"), TypeS.Str).ToString
+            gvUnify.Cells(rowNo, 16).Value = BlankCheckValue(ClsGloval.gs_company, TypeS.Str).ToString
 
-            gvUnify.Cells(rowNo, 17).Value = BlankCheckValue(dr("cust_memo"), 0).ToString
-            gvUnify.Cells(rowNo, 18).Value = BlankCheckValue(dr("cust_memo2"), 0).ToString
-            gvUnify.Cells(rowNo, 19).Value = BlankCheckValue(dr("priority_comment"), 0).ToString
+            gvUnify.Cells(rowNo, 17).Value = BlankCheckValue(dr("cust_memo"), TypeS.Str).ToString
+            gvUnify.Cells(rowNo, 18).Value = BlankCheckValue(dr("cust_memo2"), TypeS.Str).ToString
+            gvUnify.Cells(rowNo, 19).Value = BlankCheckValue(dr("priority_comment"), TypeS.Str).ToString
 
 
             gvUnify.Cells(rowNo, 1).Value = True
@@ -186,24 +186,24 @@ Public Class Frm_nayose_detail
                 '重複行でmemo1に記載がある場合
                 If flag.ib_memo1 Then
                     '名寄せ先のmemo1が空でない場合で、nullでもmemo1も空でない場合
-                    If BlankCheckValue(gvUnify.Cells(ll_i, 17).Value, 0).ToString <> "" Then
-                        as_memo1_str = as_memo1_str & vbCrLf & BlankCheckValue(gvUnify.Cells(ll_i, 17).Value, 0).ToString
+                    If BlankCheckValue(gvUnify.Cells(ll_i, 17).Value, TypeS.Str).ToString <> "" Then
+                        as_memo1_str = as_memo1_str & vbCrLf & BlankCheckValue(gvUnify.Cells(ll_i, 17).Value, TypeS.Str).ToString
                     End If
                 End If
 
                 '重複行でmemo2に記載がある場合
                 If flag.ib_memo2 Then
                     '名寄せ先のmemo2が空でない場合で、nullでもmemo2も空でない場合
-                    If BlankCheckValue(gvUnify.Cells(ll_i, 18).Value, 0).ToString <> "" Then
-                        as_memo2_str = as_memo2_str & vbCrLf & BlankCheckValue(gvUnify.Cells(ll_i, 18).Value, 0).ToString
+                    If BlankCheckValue(gvUnify.Cells(ll_i, 18).Value, TypeS.Str).ToString <> "" Then
+                        as_memo2_str = as_memo2_str & vbCrLf & BlankCheckValue(gvUnify.Cells(ll_i, 18).Value, TypeS.Str).ToString
                     End If
                 End If
 
                 '重複行で重要度に記載がある場合
                 If flag.ib_priority Then
                     '名寄せ先の重要度が空でない場合で、nullでも重要度も空でない場合
-                    If BlankCheckValue(gvUnify.Cells(ll_i, 19).Value, 0).ToString <> "" Then
-                        as_priority_str = as_priority_str & vbCrLf & BlankCheckValue(gvUnify.Cells(ll_i, 19).Value, 0).ToString
+                    If BlankCheckValue(gvUnify.Cells(ll_i, 19).Value, TypeS.Str).ToString <> "" Then
+                        as_priority_str = as_priority_str & vbCrLf & BlankCheckValue(gvUnify.Cells(ll_i, 19).Value, TypeS.Str).ToString
                     End If
                 End If
 

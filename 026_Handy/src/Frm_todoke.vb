@@ -203,7 +203,7 @@ Public Class Frm_todoke
 
         IraiDouFlg = True
         'ご依頼主と同じ
-        If cmnModule.BlankCheckValue(Buy.Customer_id, 0) <> "" Then
+        If cmnModule.BlankCheckValue(Buy.Customer_id, cmnModule.TypeS.Str) <> "" Then
             il_custid = Convert.ToInt64(Buy.Customer_id)
         Else
             il_custid = Nothing

@@ -587,7 +587,7 @@ Partial Public Class frm_uketuke
             '入金先のお客様を修正
             Dim ls_updsql As String
             Dim ls_nyukin As String = Convert.ToString(Me.Uc_header1.GetValue(0, "siharai_name"))
-            Dim ls_cusid As String = BlankCheckValue(buy_.seikyu_cd, 2).ToString
+            Dim ls_cusid As String = BlankCheckValue(buy_.seikyu_cd, TypeS.Num).ToString
             ls_updsql = ""
             ' OleDb binds "?" placeholders by position, not by name, so the AddWithValue calls
             ' must keep the order nyukin, id, company.
@@ -648,7 +648,7 @@ Partial Public Class frm_uketuke
             End If
 
             '請求先名
-            If Me.Uc_header1.GetValue(0, "seikyu_cd") Is Nothing And BlankCheckValue(Me.Uc_header1.GetValue(0, "seikyu_name"), 0) = "" Then
+            If Me.Uc_header1.GetValue(0, "seikyu_cd") Is Nothing And BlankCheckValue(Me.Uc_header1.GetValue(0, "seikyu_name"), TypeS.Str) = "" Then
                 MessageBox.Show("請求先が指定されていません。")
 
                 Me.Uc_header1.CurrentCellPosition = New CellPosition(0, "seikyu_cd")

@@ -60,12 +60,12 @@ Public Class Uct_cust_irai
 					For Each DRow In ds.Tables(0).Rows
 						fps_list.AddRows(row, 1)
 
-						fps_list.Cells(row, 1).Value = cmn.cmnModule.BlankCheckValue(DRow("Customer_name"), 0)
-						fps_list.Cells(row, 2).Value = cmn.cmnModule.BlankCheckValue(DRow("Customer_zip"), 0)
-						fps_list.Cells(row, 3).Value = cmn.cmnModule.BlankCheckValue(DRow("Customer_add1"), 0)
-						fps_list.Cells(row, 4).Value = cmn.cmnModule.BlankCheckValue(DRow("Customer_add2"), 0)
-						fps_list.Cells(row, 5).Value = cmn.cmnModule.BlankCheckValue(DRow("Customer_add3"), 0)
-						fps_list.Cells(row, 6).Value = cmn.cmnModule.BlankCheckValue(DRow("Customer_tel"), 0)
+						fps_list.Cells(row, 1).Value = cmn.cmnModule.BlankCheckValue(DRow("Customer_name"), cmn.cmnModule.TypeS.Str)
+						fps_list.Cells(row, 2).Value = cmn.cmnModule.BlankCheckValue(DRow("Customer_zip"), cmn.cmnModule.TypeS.Str)
+						fps_list.Cells(row, 3).Value = cmn.cmnModule.BlankCheckValue(DRow("Customer_add1"), cmn.cmnModule.TypeS.Str)
+						fps_list.Cells(row, 4).Value = cmn.cmnModule.BlankCheckValue(DRow("Customer_add2"), cmn.cmnModule.TypeS.Str)
+						fps_list.Cells(row, 5).Value = cmn.cmnModule.BlankCheckValue(DRow("Customer_add3"), cmn.cmnModule.TypeS.Str)
+						fps_list.Cells(row, 6).Value = cmn.cmnModule.BlankCheckValue(DRow("Customer_tel"), cmn.cmnModule.TypeS.Str)
 						' The number column shows the id zero-padded to six digits, so 42 becomes
 						' "000042"; the hidden column 8 keeps the raw id for deleting.
 						fps_list.Cells(row, 7).Value = CLng(DRow("Customer_id")).ToString("000000")

@@ -46,8 +46,8 @@ Public Class Uct_cust_rireki
         For Each dr As DataRow In ds.Tables(0).Rows
             fps_list.AddRows(row, 1)
             fps_list.Cells(row, 0).Value = CDate(dr("den_toroku_dt")).ToString("yyyy/MM/dd")
-            fps_list.Cells(row, 1).Value = cmn.cmnModule.BlankCheckValue(dr("Denno"), 0)
-            fps_list.Cells(row, 2).Value = cmn.cmnModule.BlankCheckValue(dr("syohin_name1"), 0)
+            fps_list.Cells(row, 1).Value = cmn.cmnModule.BlankCheckValue(dr("Denno"), cmn.cmnModule.TypeS.Str)
+            fps_list.Cells(row, 2).Value = cmn.cmnModule.BlankCheckValue(dr("syohin_name1"), cmn.cmnModule.TypeS.Str)
             fps_list.Cells(row, 3).Value = dr("Syohin_su1")
             fps_list.Cells(row, 4).Value = dr("Syohin_tanka1")
             fps_list.Cells(row, 5).Value = dr("Syohin_amount1")

@@ -193,7 +193,7 @@ Public Class Cpt_A5_laser
             MDr = CType(ds.Tables(0).Rows(j), System.Data.DataRow)
 
             '発払いの場合は、発払い側の情報、右の会社情報を印刷
-            If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Then
+            If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Then
 
                 ' With haso_print_kbn "1", the lower right area shows the company block. It prints
                 ' the company name, or daihyo_name when the company name is empty. The third copy
@@ -201,19 +201,19 @@ Public Class Cpt_A5_laser
                 e.Graphics.DrawImage(My.Resources.FrameShukkaMotoInfoRightLaser, w_hosei * 10 + leftmargin + 110.5F, h_hosei * 10 + topmargin - 4 + 95, 90, 48)
 
                 '会社名前
-                If BlankCheckValue(MDr("company_name"), 0).ToString <> "" Then
-                    cls_d.stringLT(BlankCheckValue(MDr("company_name"), 0).ToString, w_hosei + 13, h_hosei + 10, 12, 4, 0.7)
+                If BlankCheckValue(MDr("company_name"), TypeS.Str).ToString <> "" Then
+                    cls_d.stringLT(BlankCheckValue(MDr("company_name"), TypeS.Str).ToString, w_hosei + 13, h_hosei + 10, 12, 4, 0.7)
                 Else
-                    cls_d.stringLT(BlankCheckValue(MDr("daihyo_name"), 0).ToString, w_hosei + 13, h_hosei + 10, 12, 4, 0.7)
+                    cls_d.stringLT(BlankCheckValue(MDr("daihyo_name"), TypeS.Str).ToString, w_hosei + 13, h_hosei + 10, 12, 4, 0.7)
                 End If
                 '住所
-                cls_d.stringLT(BlankCheckValue(MDr("company_add1"), 0).ToString & vbCrLf & BlankCheckValue(MDr("company_add2"), 0).ToString, w_hosei + 13, h_hosei + 10.8, 12, 5, 1.5)
+                cls_d.stringLT(BlankCheckValue(MDr("company_add1"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(MDr("company_add2"), TypeS.Str).ToString, w_hosei + 13, h_hosei + 10.8, 12, 5, 1.5)
                 '電話番号
-                cls_d.stringLT(BlankCheckValue(MDr("company_tel"), 0).ToString, w_hosei + 13, h_hosei + 11.9, 12, 4, 0.7)
+                cls_d.stringLT(BlankCheckValue(MDr("company_tel"), TypeS.Str).ToString, w_hosei + 13, h_hosei + 11.9, 12, 4, 0.7)
 
                 '受付№
-                If BlankCheckValue(MDr("ukeno_print_kbn"), 0).ToString = "1" Then
-                    cls_d.stringLT("受付№:" & BlankCheckValue(MDr("Denno"), 0) & "-" & BlankCheckValue(MDr("sort_no"), 0), w_hosei + 13, h_hosei + 12.6, 7, 2.8, 0.4)
+                If BlankCheckValue(MDr("ukeno_print_kbn"), TypeS.Str).ToString = "1" Then
+                    cls_d.stringLT("受付№:" & BlankCheckValue(MDr("Denno"), TypeS.Str) & "-" & BlankCheckValue(MDr("sort_no"), TypeS.Str), w_hosei + 13, h_hosei + 12.6, 7, 2.8, 0.4)
                 End If
             Else
 
@@ -221,7 +221,7 @@ Public Class Cpt_A5_laser
                 ' empty toiawase the lower right area stays blank: neither the slip nor the
                 ' recipient copy frame is drawn.
                 If kakunin = "on" Then
-                    v1 = BlankCheckValue(MDr("toiawase"), 0)
+                    v1 = BlankCheckValue(MDr("toiawase"), TypeS.Str)
                     ' toiawase is split as 4-4-4 characters, so any non-empty value needs at least
                     ' 12 characters or Substring throws. Example: 999999999999 prints as
                     ' 9999-9999-9999.
@@ -229,12 +229,12 @@ Public Class Cpt_A5_laser
                         '発送元確認票
                         cls_d.stringLT("発送元確認票", w_hosei + 11.5, h_hosei + 9.5, 11, 2.3, 0.4)
                         '受付番号
-                        cls_d.stringLT("受付№:" & BlankCheckValue(MDr("Denno"), 0) & "-" & BlankCheckValue(MDr("sort_no"), 0), w_hosei + 14, h_hosei + 9.55, 7, 2.8, 0.4)
+                        cls_d.stringLT("受付№:" & BlankCheckValue(MDr("Denno"), TypeS.Str) & "-" & BlankCheckValue(MDr("sort_no"), TypeS.Str), w_hosei + 14, h_hosei + 9.55, 7, 2.8, 0.4)
                         '問い合わせ番号
                         cls_d.stringLT("問合せ№:" & v1.Substring(0, 4) & "-" & v1.Substring(4, 4) & "-" & v1.Substring(8, 4), w_hosei + 16.6, h_hosei + 9.55, 7, 4, 0.4)
                         'メモ欄
                         cls_d.stringLT("メモ:", w_hosei + 11.5, h_hosei + 10.05, 11, 2.3, 0.4)
-                        cls_d.stringLT(BlankCheckValue(MDr("tekiyo"), 0), w_hosei + 12.5, h_hosei + 10.05, 11, 7.5, 1)
+                        cls_d.stringLT(BlankCheckValue(MDr("tekiyo"), TypeS.Str), w_hosei + 12.5, h_hosei + 10.05, 11, 7.5, 1)
                         Dim barcode As New GrapeCity.Win.BarCode.GcBarCode()
                         barcode.Type = GrapeCity.Win.BarCode.ValueType.BarType.CodeVariantsNW7
                         ' NW7 value wrapped in "a" start and stop characters. CheckDigit is off,
@@ -260,10 +260,10 @@ Public Class Cpt_A5_laser
                         cls_d.stringLT("ご依頼主:", w_hosei + 11.5, h_hosei + 12.4, 6, 2.3, 0.3)
                         '依頼主名前
                         v = ""
-                        v = BlankCheckValue(MDr("irai_name"), 0) + " "
+                        v = BlankCheckValue(MDr("irai_name"), TypeS.Str) + " "
                         ' Honorific codes: 001 様, 002 御中, 003 先生. Any other value, including
                         ' empty, also gives 様. The same mapping repeats for every name below.
-                        Select Case BlankCheckValue(MDr("irai_keisyo"), 0)
+                        Select Case BlankCheckValue(MDr("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 v = v & "様"
                             Case "002"
@@ -277,8 +277,8 @@ Public Class Cpt_A5_laser
                         '発送先情報
                         cls_d.stringLT("お届け先:", w_hosei + 11.5, h_hosei + 13, 6, 2.3, 0.4)
                         v = ""
-                        v = BlankCheckValue(MDr("todoke_name"), 0) + " "
-                        Select Case BlankCheckValue(MDr("todoke_keisyo"), 0)
+                        v = BlankCheckValue(MDr("todoke_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(MDr("todoke_keisyo"), TypeS.Str)
                             Case "001"
                                 v = v & "様"
                             Case "002"
@@ -305,7 +305,7 @@ Public Class Cpt_A5_laser
 
             ' BlankCheckValue is applied to the ToString result, and a null siwake_cd gives "", so
             ' no sorting barcode is drawn.
-            If BlankCheckValue(MDr("siwake_cd").ToString, 0) = "" Then
+            If BlankCheckValue(MDr("siwake_cd").ToString, TypeS.Str) = "" Then
                 v = ""
             Else
                 ' Characters 2 to 7 of siwake_cd are used, so a non-empty code needs at least 7
@@ -345,52 +345,52 @@ Public Class Cpt_A5_laser
 
             ' Each recipient field is printed on the upper label and again 7.9 units lower on the
             ' copy. Sender fields on the left use a 7.4 offset instead.
-            cls_d.stringLT("TEL." + BlankCheckValue(MDr("todoke_tel"), 0), w_hosei + 1.6, h_hosei + 1.7, 12, 3.5, 0.5)
-            cls_d.stringLT("TEL." + BlankCheckValue(MDr("todoke_tel"), 0), w_hosei + 1.6, h_hosei + 1.7 + 7.9, 10, 3.5, 0.5)
+            cls_d.stringLT("TEL." + BlankCheckValue(MDr("todoke_tel"), TypeS.Str), w_hosei + 1.6, h_hosei + 1.7, 12, 3.5, 0.5)
+            cls_d.stringLT("TEL." + BlankCheckValue(MDr("todoke_tel"), TypeS.Str), w_hosei + 1.6, h_hosei + 1.7 + 7.9, 10, 3.5, 0.5)
             ' The empty Then branch is intended. The third copy is drawn only when haso_print_kbn
             ' is not "1" and kakunin is not "on", because otherwise the company block or the slip
             ' occupies that area. Every repeated check below follows the same rule.
-            If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+            If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
             Else
-                cls_d.stringLT("TEL." + BlankCheckValue(MDr("todoke_tel"), 0), w_hosei + 1.6 + 10, h_hosei + 1.7 + 7.9, 10, 3.5, 0.5)
+                cls_d.stringLT("TEL." + BlankCheckValue(MDr("todoke_tel"), TypeS.Str), w_hosei + 1.6 + 10, h_hosei + 1.7 + 7.9, 10, 3.5, 0.5)
             End If
 
             '郵便番号（右）
-            If BlankCheckValue(MDr("todoke_zip"), 0) = "" Then
+            If BlankCheckValue(MDr("todoke_zip"), TypeS.Str) = "" Then
                 v = ""
             Else
                 ' Mid does not throw on short input, so a zip shorter than 4 characters prints
                 ' with a trailing dash. Example: 1234567 gives 〒123-4567.
-                v = "〒" & Mid(BlankCheckValue(MDr("todoke_zip"), 0), 1, 3) & "-" & Mid(BlankCheckValue(MDr("todoke_zip"), 0), 4)
+                v = "〒" & Mid(BlankCheckValue(MDr("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(MDr("todoke_zip"), TypeS.Str), 4)
             End If
             cls_d.stringLT(v, w_hosei + 5.7, h_hosei + 1.7, 12, 2, 0.5)
             cls_d.stringLT(v, w_hosei + 5.7, h_hosei + 1.7 + 7.9, 10, 2, 0.5)
-            If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+            If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
             Else
                 cls_d.stringLT(v, w_hosei + 5.7 + 9.3, h_hosei + 1.7 + 7.9, 10, 2, 0.5)
             End If
 
             '住所（右）
-            v = BlankCheckValue(MDr("todoke_add1"), 0) + vbCrLf + BlankCheckValue(MDr("todoke_add2"), 0)
+            v = BlankCheckValue(MDr("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(MDr("todoke_add2"), TypeS.Str)
             cls_d.stringLT(v, w_hosei + 1.6, h_hosei + 2.1, 12, 7, 1)
             cls_d.stringLT(v, w_hosei + 1.6, h_hosei + 2.1 + 7.9, 10, 7, 0.8)
-            If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+            If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
             Else
                 cls_d.stringLT(v, w_hosei + 1.6 + 10, h_hosei + 2.1 + 7.9, 10, 6, 0.8)
             End If
 
             '会社名２（右）
-            v = BlankCheckValue(MDr("todoke_name2"), 0)
+            v = BlankCheckValue(MDr("todoke_name2"), TypeS.Str)
             cls_d.stringLT(v, w_hosei + 1.6, h_hosei + 3.1, 11, 7, 0.5)
             cls_d.stringLT(v, w_hosei + 1.6, h_hosei + 2.9 + 7.9, 10, 7, 0.4)
-            If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+            If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
             Else
                 cls_d.stringLT(v, w_hosei + 1.6 + 10, h_hosei + 2.9 + 7.9, 10, 6, 0.4)
             End If
 
             '会社名（右）
-            v = BlankCheckValue(MDr("todoke_name"), 0) + " "
-            Select Case BlankCheckValue(MDr("todoke_keisyo"), 0)
+            v = BlankCheckValue(MDr("todoke_name"), TypeS.Str) + " "
+            Select Case BlankCheckValue(MDr("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     v = v & "様"
                 Case "002"
@@ -402,7 +402,7 @@ Public Class Cpt_A5_laser
             End Select
             cls_d.stringLT(v, w_hosei + 1.6, h_hosei + 3.6, 12, 7, 0.5)
             cls_d.stringLT(v, w_hosei + 1.6, h_hosei + 3.3 + 7.9, 10, 7, 0.5)
-            If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+            If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
             Else
                 cls_d.stringLT(v, w_hosei + 1.6 + 10, h_hosei + 3.3 + 7.9, 10, 6, 0.5)
             End If
@@ -421,61 +421,61 @@ Public Class Cpt_A5_laser
                     Case "1"
 
                         '電話番号（左）
-                        cls_d.stringLT("TEL." + BlankCheckValue(MDr("irai_tel"), 0), w_hosei + 1.9, h_hosei + 4.2, 11, 2.2, 0.3)
-                        cls_d.stringLT("TEL." + BlankCheckValue(MDr("irai_tel"), 0), w_hosei + 1.9, h_hosei + 4.2 + 7.4, 11, 2.2, 0.3)
-                        If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                        cls_d.stringLT("TEL." + BlankCheckValue(MDr("irai_tel"), TypeS.Str), w_hosei + 1.9, h_hosei + 4.2, 11, 2.2, 0.3)
+                        cls_d.stringLT("TEL." + BlankCheckValue(MDr("irai_tel"), TypeS.Str), w_hosei + 1.9, h_hosei + 4.2 + 7.4, 11, 2.2, 0.3)
+                        If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         Else
-                            cls_d.stringLT("TEL." + BlankCheckValue(MDr("irai_tel"), 0), w_hosei + 1.9 + 10, h_hosei + 4.2 + 7.4, 11, 2.2, 0.3)
+                            cls_d.stringLT("TEL." + BlankCheckValue(MDr("irai_tel"), TypeS.Str), w_hosei + 1.9 + 10, h_hosei + 4.2 + 7.4, 11, 2.2, 0.3)
                         End If
 
                         '郵便番号（左）
-                        If BlankCheckValue(MDr("irai_zip"), 0) = "" Then
+                        If BlankCheckValue(MDr("irai_zip"), TypeS.Str) = "" Then
                             v = ""
                         Else
-                            v = "〒" & Mid(BlankCheckValue(MDr("irai_zip"), 0), 1, 3) & "-" & Mid(BlankCheckValue(MDr("irai_zip"), 0), 4)
+                            v = "〒" & Mid(BlankCheckValue(MDr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(MDr("irai_zip"), TypeS.Str), 4)
                         End If
                         cls_d.stringLT(v, w_hosei + 5.4, h_hosei + 4.2, 11, 1.2, 0.3)
                         cls_d.stringLT(v, w_hosei + 5.4, h_hosei + 4.2 + 7.4, 11, 1.2, 0.3)
-                        If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                        If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         Else
                             cls_d.stringLT(v, w_hosei + 5.4 + 9, h_hosei + 4.2 + 7.4, 11, 1.2, 0.3)
                         End If
                         '住所（左）
-                        v = BlankCheckValue(MDr("irai_add1"), 0)
+                        v = BlankCheckValue(MDr("irai_add1"), TypeS.Str)
                         ' add2 goes on a new line only when present, so a missing add2 leaves no
                         ' blank line.
-                        If BlankCheckValue(MDr("irai_add2"), 0).ToString <> "" Then
-                            v = v + vbCrLf + BlankCheckValue(MDr("irai_add2"), 0)
+                        If BlankCheckValue(MDr("irai_add2"), TypeS.Str).ToString <> "" Then
+                            v = v + vbCrLf + BlankCheckValue(MDr("irai_add2"), TypeS.Str)
                         End If
                         ' When a second name line follows at 5.1, the address gets 0.6 for its
                         ' last argument instead of 0.9, and the name moves from 5.3 to 5.4.
-                        If BlankCheckValue(MDr("irai_name2"), 0).ToString <> "" Then
+                        If BlankCheckValue(MDr("irai_name2"), TypeS.Str).ToString <> "" Then
                             cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 4.5, 11, 5, 0.6)
                             cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 4.5 + 7.4, 10, 7, 0.6)
-                            If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                            If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                             Else
                                 cls_d.stringLT(v, w_hosei + 1.9 + 10, h_hosei + 4.5 + 7.4, 10, 6, 0.6)
                             End If
                         Else
                             cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 4.5, 11, 5, 0.9)
                             cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 4.5 + 7.4, 10, 7, 0.9)
-                            If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                            If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                             Else
                                 cls_d.stringLT(v, w_hosei + 1.9 + 10, h_hosei + 4.5 + 7.4, 10, 6, 0.9)
                             End If
                         End If
 
                         '会社名２（左）
-                        v = BlankCheckValue(MDr("irai_name2"), 0)
+                        v = BlankCheckValue(MDr("irai_name2"), TypeS.Str)
                         cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.1, 11, 5, 0.3)
                         cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.1 + 7.4, 11, 7, 0.3)
-                        If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                        If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         Else
                             cls_d.stringLT(v, w_hosei + 1.9 + 10, h_hosei + 5.1 + 7.4, 11, 6, 0.3)
                         End If
                         '会社名（左）
-                        v = BlankCheckValue(MDr("irai_name"), 0) + " "
-                        Select Case BlankCheckValue(MDr("irai_keisyo"), 0)
+                        v = BlankCheckValue(MDr("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(MDr("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 v = v & "様"
                             Case "002"
@@ -485,17 +485,17 @@ Public Class Cpt_A5_laser
                             Case Else
                                 v = v & "様"
                         End Select
-                        If BlankCheckValue(MDr("irai_name2"), 0).ToString <> "" Then
+                        If BlankCheckValue(MDr("irai_name2"), TypeS.Str).ToString <> "" Then
                             cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.4, 11, 5, 0.4)
                             cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.4 + 7.4, 11, 7, 0.3)
-                            If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                            If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                             Else
                                 cls_d.stringLT(v, w_hosei + 1.9 + 10, h_hosei + 5.4 + 7.4, 11, 6, 0.3)
                             End If
                         Else
                             cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.3, 11, 5, 0.4)
                             cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.3 + 7.4, 11, 7, 0.4)
-                            If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                            If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                             Else
                                 cls_d.stringLT(v, w_hosei + 1.9 + 10, h_hosei + 5.3 + 7.4, 11, 6, 0.4)
                             End If
@@ -506,70 +506,70 @@ Public Class Cpt_A5_laser
                     Case "2"
                         're．．．2005/10発払い電話番号が自社になっているため
                         '電話番号（左）
-                        cls_d.stringLT("TEL." + BlankCheckValue(MDr("company_tel"), 0), w_hosei + 1.9, h_hosei + 4.2, 11, 2.2, 0.3)
-                        cls_d.stringLT("TEL." + BlankCheckValue(MDr("company_tel"), 0), w_hosei + 1.9, h_hosei + 4.2 + 7.4, 11, 2.2, 0.3)
-                        If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                        cls_d.stringLT("TEL." + BlankCheckValue(MDr("company_tel"), TypeS.Str), w_hosei + 1.9, h_hosei + 4.2, 11, 2.2, 0.3)
+                        cls_d.stringLT("TEL." + BlankCheckValue(MDr("company_tel"), TypeS.Str), w_hosei + 1.9, h_hosei + 4.2 + 7.4, 11, 2.2, 0.3)
+                        If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         Else
-                            cls_d.stringLT("TEL." + BlankCheckValue(MDr("company_tel"), 0), w_hosei + 1.9 + 10, h_hosei + 4.2 + 7.4, 11, 2.2, 0.3)
+                            cls_d.stringLT("TEL." + BlankCheckValue(MDr("company_tel"), TypeS.Str), w_hosei + 1.9 + 10, h_hosei + 4.2 + 7.4, 11, 2.2, 0.3)
                         End If
 
                         '郵便番号（左）
-                        If BlankCheckValue(MDr("company_zip"), 0) = "" Then
+                        If BlankCheckValue(MDr("company_zip"), TypeS.Str) = "" Then
                             v = ""
                         Else
-                            v = "〒" & Mid(BlankCheckValue(MDr("company_zip"), 0), 1, 3) & "-" & Mid(BlankCheckValue(MDr("company_zip"), 0), 4)
+                            v = "〒" & Mid(BlankCheckValue(MDr("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(MDr("company_zip"), TypeS.Str), 4)
                         End If
                         cls_d.stringLT(v, w_hosei + 5.4, h_hosei + 4.2, 11, 1.2, 0.3)
                         cls_d.stringLT(v, w_hosei + 5.4, h_hosei + 4.2 + 7.4, 11, 1.2, 0.3)
-                        If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                        If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         Else
                             cls_d.stringLT(v, w_hosei + 5.4 + 9, h_hosei + 4.2 + 7.4, 11, 1.2, 0.3)
                         End If
 
                         '住所（左）
-                        v = BlankCheckValue(MDr("company_add1"), 0)
-                        If BlankCheckValue(MDr("company_add2"), 0).ToString <> "" Then
-                            v = v + vbCrLf + BlankCheckValue(MDr("company_add2"), 0)
+                        v = BlankCheckValue(MDr("company_add1"), TypeS.Str)
+                        If BlankCheckValue(MDr("company_add2"), TypeS.Str).ToString <> "" Then
+                            v = v + vbCrLf + BlankCheckValue(MDr("company_add2"), TypeS.Str)
                         End If
                         ' Here company_name plays the part that irai_name2 plays in the branch
                         ' above, when choosing the 0.6 or 0.9 layout.
-                        If BlankCheckValue(MDr("company_name"), 0).ToString <> "" Then
+                        If BlankCheckValue(MDr("company_name"), TypeS.Str).ToString <> "" Then
                             cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 4.5, 11, 5, 0.6)
                             cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 4.5 + 7.4, 10, 7, 0.6)
-                            If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                            If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                             Else
                                 cls_d.stringLT(v, w_hosei + 1.9 + 10, h_hosei + 4.5 + 7.4, 10, 6, 0.6)
                             End If
                         Else
                             cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 4.5, 11, 5, 0.9)
                             cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 4.5 + 7.4, 10, 7, 0.9)
-                            If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                            If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                             Else
                                 cls_d.stringLT(v, w_hosei + 1.9 + 10, h_hosei + 4.5 + 7.4, 10, 6, 0.9)
                             End If
                         End If
 
                         '会社名２（左）
-                        v = BlankCheckValue(MDr("company_name"), 0)
+                        v = BlankCheckValue(MDr("company_name"), TypeS.Str)
                         cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.1, 11, 5, 0.3)
                         cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.1 + 7.4, 11, 7, 0.3)
-                        If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                        If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         Else
                             cls_d.stringLT(v, w_hosei + 1.9 + 10, h_hosei + 5.1 + 7.4, 11, 6, 0.3)
                         End If
                         '会社名（左）
-                        v = BlankCheckValue(MDr("daihyo_name"), 0) + " "
-                        If BlankCheckValue(MDr("company_name"), 0).ToString <> "" Then
+                        v = BlankCheckValue(MDr("daihyo_name"), TypeS.Str) + " "
+                        If BlankCheckValue(MDr("company_name"), TypeS.Str).ToString <> "" Then
                             cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.4, 11, 5, 0.4)
                             cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.4 + 7.4, 11, 7, 0.3)
-                            If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                            If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                             Else
                                 cls_d.stringLT(v, w_hosei + 1.9 + 10, h_hosei + 5.4 + 7.4, 11, 6, 0.3)
                             End If
                         Else
                             cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.3, 11, 5, 0.4)
                             cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.3 + 7.4, 11, 7, 0.4)
-                            If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                            If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                             Else
                                 cls_d.stringLT(v, w_hosei + 1.9 + 10, h_hosei + 5.3 + 7.4, 11, 6, 0.4)
                             End If
@@ -577,55 +577,55 @@ Public Class Cpt_A5_laser
 
                 End Select
             Else
-                cls_d.stringLT("TEL." + BlankCheckValue(MDr("irai_tel"), 0), w_hosei + 1.9, h_hosei + 4.2, 11, 2.2, 0.3)
-                cls_d.stringLT("TEL." + BlankCheckValue(MDr("irai_tel"), 0), w_hosei + 1.9, h_hosei + 4.2 + 7.4, 11, 2.2, 0.3)
-                If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                cls_d.stringLT("TEL." + BlankCheckValue(MDr("irai_tel"), TypeS.Str), w_hosei + 1.9, h_hosei + 4.2, 11, 2.2, 0.3)
+                cls_d.stringLT("TEL." + BlankCheckValue(MDr("irai_tel"), TypeS.Str), w_hosei + 1.9, h_hosei + 4.2 + 7.4, 11, 2.2, 0.3)
+                If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                 Else
-                    cls_d.stringLT("TEL." + BlankCheckValue(MDr("irai_tel"), 0), w_hosei + 1.9 + 10, h_hosei + 4.2 + 7.4, 11, 2.2, 0.3)
+                    cls_d.stringLT("TEL." + BlankCheckValue(MDr("irai_tel"), TypeS.Str), w_hosei + 1.9 + 10, h_hosei + 4.2 + 7.4, 11, 2.2, 0.3)
                 End If
                 '郵便番号（左）
-                If BlankCheckValue(MDr("irai_zip"), 0) = "" Then
+                If BlankCheckValue(MDr("irai_zip"), TypeS.Str) = "" Then
                     v = ""
                 Else
-                    v = "〒" & Mid(BlankCheckValue(MDr("irai_zip"), 0), 1, 3) & "-" & Mid(BlankCheckValue(MDr("irai_zip"), 0), 4)
+                    v = "〒" & Mid(BlankCheckValue(MDr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(MDr("irai_zip"), TypeS.Str), 4)
                 End If
                 cls_d.stringLT(v, w_hosei + 5.4, h_hosei + 4.2, 11, 1.2, 0.3)
                 cls_d.stringLT(v, w_hosei + 5.4, h_hosei + 4.2 + 7.4, 11, 1.2, 0.3)
-                If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                 Else
                     cls_d.stringLT(v, w_hosei + 5.4 + 9, h_hosei + 4.2 + 7.4, 11, 1.2, 0.3)
                 End If
                 '住所（左）
-                v = BlankCheckValue(MDr("irai_add1"), 0)
-                If BlankCheckValue(MDr("irai_add2"), 0).ToString <> "" Then
-                    v = v + vbCrLf + BlankCheckValue(MDr("irai_add2"), 0)
+                v = BlankCheckValue(MDr("irai_add1"), TypeS.Str)
+                If BlankCheckValue(MDr("irai_add2"), TypeS.Str).ToString <> "" Then
+                    v = v + vbCrLf + BlankCheckValue(MDr("irai_add2"), TypeS.Str)
                 End If
-                If BlankCheckValue(MDr("irai_name2"), 0).ToString <> "" Then
+                If BlankCheckValue(MDr("irai_name2"), TypeS.Str).ToString <> "" Then
                     cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 4.5, 11, 5, 0.6)
                     cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 4.5 + 7.4, 10, 7, 0.6)
-                    If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                    If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                     Else
                         cls_d.stringLT(v, w_hosei + 1.9 + 10, h_hosei + 4.5 + 7.4, 10, 6, 0.6)
                     End If
                 Else
                     cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 4.5, 11, 5, 0.9)
                     cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 4.5 + 7.4, 10, 7, 0.9)
-                    If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                    If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                     Else
                         cls_d.stringLT(v, w_hosei + 1.9 + 10, h_hosei + 4.5 + 7.4, 10, 6, 0.9)
                     End If
                 End If
                 '会社名２（左）
-                v = BlankCheckValue(MDr("irai_name2"), 0)
+                v = BlankCheckValue(MDr("irai_name2"), TypeS.Str)
                 cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.1, 11, 5, 0.3)
                 cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.1 + 7.4, 11, 7, 0.3)
-                If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                 Else
                     cls_d.stringLT(v, w_hosei + 1.9 + 10, h_hosei + 5.1 + 7.4, 11, 6, 0.3)
                 End If
                 '会社名（左）
-                v = BlankCheckValue(MDr("irai_name"), 0) + " "
-                Select Case BlankCheckValue(MDr("irai_keisyo"), 0)
+                v = BlankCheckValue(MDr("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(MDr("irai_keisyo"), TypeS.Str)
                     Case "001"
                         v = v & "様"
                     Case "002"
@@ -635,17 +635,17 @@ Public Class Cpt_A5_laser
                     Case Else
                         v = v & "様"
                 End Select
-                If BlankCheckValue(MDr("irai_name2"), 0).ToString <> "" Then
+                If BlankCheckValue(MDr("irai_name2"), TypeS.Str).ToString <> "" Then
                     cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.4, 11, 5, 0.4)
                     cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.4 + 7.4, 11, 7, 0.3)
-                    If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                    If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                     Else
                         cls_d.stringLT(v, w_hosei + 1.9 + 10, h_hosei + 5.4 + 7.4, 11, 6, 0.3)
                     End If
                 Else
                     cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.3, 11, 5, 0.4)
                     cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.3 + 7.4, 11, 7, 0.4)
-                    If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                    If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                     Else
                         cls_d.stringLT(v, w_hosei + 1.9 + 10, h_hosei + 5.3 + 7.4, 11, 6, 0.4)
                     End If
@@ -658,10 +658,10 @@ Public Class Cpt_A5_laser
             If MDr("print_flg1").ToString = "1" Then
                 ' A quantity of 0 prints the item name alone. Otherwise " × n" is appended.
                 ' Example: a name with Syohin_su1 3 prints as "name × 3".
-                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name1"), 0) & IIf(BlankCheckValue(MDr("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su1"), 3).ToString), 0)
+                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name1"), 0) & IIf(BlankCheckValue(MDr("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su1"), 3).ToString), TypeS.Str)
                 cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.7, 10, 4, 0.45)
                 cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.7 + 7.4, 8, 7, 0.2)
-                If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                 Else
                     cls_d.stringLT(v, w_hosei + 1.9 + 10, h_hosei + 5.7 + 7.4, 8, 6, 0.2)
                 End If
@@ -669,10 +669,10 @@ Public Class Cpt_A5_laser
             '商品名２
             v = ""
             If MDr("print_flg2").ToString = "1" Then
-                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name2"), 0) & IIf(BlankCheckValue(MDr("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su2"), 3).ToString), 0)
+                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name2"), 0) & IIf(BlankCheckValue(MDr("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su2"), 3).ToString), TypeS.Str)
                 cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 6.1, 10, 4, 0.45)
                 cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.9 + 7.4, 8, 7, 0.2)
-                If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                 Else
                     cls_d.stringLT(v, w_hosei + 1.9 + 10, h_hosei + 5.9 + 7.4, 8, 6, 0.2)
                 End If
@@ -680,10 +680,10 @@ Public Class Cpt_A5_laser
 
             v = ""
             If MDr("print_flg3").ToString = "1" Then
-                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name3"), 0) & IIf(BlankCheckValue(MDr("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su3"), 3).ToString), 0)
+                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name3"), 0) & IIf(BlankCheckValue(MDr("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su3"), 3).ToString), TypeS.Str)
                 cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 6.5, 10, 4, 0.45)
                 cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 6.1 + 7.4, 8, 7, 0.2)
-                If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                 Else
                     cls_d.stringLT(v, w_hosei + 1.9 + 10, h_hosei + 6.1 + 7.4, 8, 6, 0.2)
                 End If
@@ -693,25 +693,25 @@ Public Class Cpt_A5_laser
             v = ""
             ' The note and noshi fields are printed only on the upper label, not on its copies.
             If MDr("tekiyo_print_kbn").ToString = "1" Then
-                v = BlankCheckValue(MDr("tekiyo"), 0)
+                v = BlankCheckValue(MDr("tekiyo"), TypeS.Str)
                 cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 7.0, 10, 2.6, 0.6)
             End If
             'のし欄
             v = ""
             If MDr("nosi_print_kbn").ToString = "1" Then
-                v = BlankCheckValue(MDr("nosi"), 0)
+                v = BlankCheckValue(MDr("nosi"), TypeS.Str)
                 cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 7.6, 10, 2.6, 0.3)
             End If
 
             '右側お問い合わせ
-            teisei = BlankCheckValue(MDr("toiawase"), 0)
+            teisei = BlankCheckValue(MDr("toiawase"), TypeS.Str)
 
             ' teisei holds toiawase and is reused for the second label's tracking block further
             ' down. It needs the same 12-character minimum.
             If teisei <> "" Then
                 cls_d.stringLT(teisei.Substring(0, 4) & "-" & teisei.Substring(4, 4) & "-" & teisei.Substring(8, 4), w_hosei + 8.45, h_hosei + 1.3, 10, 2.3, 0.5)
                 cls_d.stringLT(teisei.Substring(0, 4) & "-" & teisei.Substring(4, 4) & "-" & teisei.Substring(8, 4), w_hosei + 8.45, h_hosei + 1.3 + 7.9, 10, 2.3, 0.5)
-                If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                 Else
                     cls_d.stringLT(teisei.Substring(0, 4) & "-" & teisei.Substring(4, 4) & "-" & teisei.Substring(8, 4), w_hosei + 8.45 + 9, h_hosei + 1.3 + 7.9, 10, 2.3, 0.5)
                 End If
@@ -733,17 +733,17 @@ Public Class Cpt_A5_laser
                 ' The year is padded to 4 characters and its last two are kept. Example: 2024
                 ' gives 24, and an empty year gives two spaces. Month and day are padded to 2
                 ' characters with spaces, not zeros.
-                cls_d.stringLT(BlankCheckValue(MDr("ukedt_yy"), 0).ToString.PadLeft(4, " "c).Substring(2, 2), w_hosei + 9.1, h_hosei + 1.7, 8, 0.4, 0.3) '年
-                cls_d.stringLT(BlankCheckValue(MDr("ukedt_mm"), 0).ToString.PadLeft(2, " "c), w_hosei + 9.8, h_hosei + 1.7, 8, 0.4, 0.3) '月
-                cls_d.stringLT(BlankCheckValue(MDr("ukedt_dd"), 0).ToString.PadLeft(2, " "c), w_hosei + 10.3, h_hosei + 1.7, 8, 0.4, 0.3) '日
-                cls_d.stringLT(BlankCheckValue(MDr("ukedt_yy"), 0).ToString.PadLeft(4, " "c).Substring(2, 2), w_hosei + 9.1, h_hosei + 1.7 + 7.9, 8, 0.4, 0.3) '年
-                cls_d.stringLT(BlankCheckValue(MDr("ukedt_mm"), 0).ToString.PadLeft(2, " "c), w_hosei + 9.8, h_hosei + 1.7 + 7.9, 8, 0.4, 0.3) '月
-                cls_d.stringLT(BlankCheckValue(MDr("ukedt_dd"), 0).ToString.PadLeft(2, " "c), w_hosei + 10.3, h_hosei + 1.7 + 7.9, 8, 0.4, 0.3) '日
-                If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                cls_d.stringLT(BlankCheckValue(MDr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), w_hosei + 9.1, h_hosei + 1.7, 8, 0.4, 0.3) '年
+                cls_d.stringLT(BlankCheckValue(MDr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), w_hosei + 9.8, h_hosei + 1.7, 8, 0.4, 0.3) '月
+                cls_d.stringLT(BlankCheckValue(MDr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), w_hosei + 10.3, h_hosei + 1.7, 8, 0.4, 0.3) '日
+                cls_d.stringLT(BlankCheckValue(MDr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), w_hosei + 9.1, h_hosei + 1.7 + 7.9, 8, 0.4, 0.3) '年
+                cls_d.stringLT(BlankCheckValue(MDr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), w_hosei + 9.8, h_hosei + 1.7 + 7.9, 8, 0.4, 0.3) '月
+                cls_d.stringLT(BlankCheckValue(MDr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), w_hosei + 10.3, h_hosei + 1.7 + 7.9, 8, 0.4, 0.3) '日
+                If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                 Else
-                    cls_d.stringLT(BlankCheckValue(MDr("ukedt_yy"), 0).ToString.PadLeft(4, " "c).Substring(2, 2), w_hosei + 9.1 + 9, h_hosei + 1.7 + 7.9, 8, 0.4, 0.3) '年
-                    cls_d.stringLT(BlankCheckValue(MDr("ukedt_mm"), 0).ToString.PadLeft(2, " "c), w_hosei + 9.8 + 9, h_hosei + 1.7 + 7.9, 8, 0.4, 0.3) '月
-                    cls_d.stringLT(BlankCheckValue(MDr("ukedt_dd"), 0).ToString.PadLeft(2, " "c), w_hosei + 10.3 + 9, h_hosei + 1.7 + 7.9, 8, 0.4, 0.3) '日
+                    cls_d.stringLT(BlankCheckValue(MDr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), w_hosei + 9.1 + 9, h_hosei + 1.7 + 7.9, 8, 0.4, 0.3) '年
+                    cls_d.stringLT(BlankCheckValue(MDr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), w_hosei + 9.8 + 9, h_hosei + 1.7 + 7.9, 8, 0.4, 0.3) '月
+                    cls_d.stringLT(BlankCheckValue(MDr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), w_hosei + 10.3 + 9, h_hosei + 1.7 + 7.9, 8, 0.4, 0.3) '日
                 End If
             End If
 
@@ -763,7 +763,7 @@ Public Class Cpt_A5_laser
                     cls_d.stringLT("月", w_hosei + 9.6, h_hosei + 2.6 + 7.9, 11, 0.5, 0.5)
                     cls_d.stringLT(dt.Day.ToString("00"), w_hosei + 10.0, h_hosei + 2.6 + 7.9, 11, 0.5, 0.5) '日
                     cls_d.stringLT("日", w_hosei + 10.4, h_hosei + 2.6 + 7.9, 11, 0.5, 0.5)
-                    If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                    If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                     Else
                         cls_d.stringLT(dt.Month.ToString("00"), w_hosei + 9.2 + 9, h_hosei + 2.6 + 7.9, 11, 0.5, 0.5) '月
                         cls_d.stringLT("月", w_hosei + 9.6 + 9, h_hosei + 2.6 + 7.9, 11, 0.5, 0.5)
@@ -786,7 +786,7 @@ Public Class Cpt_A5_laser
                     If h >= 1 AndAlso h <= 11 Then '午前中
                         cls_d.stringLT("午前中", w_hosei + 9.2, h_hosei + 3.6, 11, 1.5, 0.4)
                         cls_d.stringLT("午前中", w_hosei + 9.2, h_hosei + 3.6 + 7.9, 11, 1.5, 0.4)
-                        If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                        If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         Else
                             cls_d.stringLT("午前中", w_hosei + 9.2 + 9, h_hosei + 3.6 + 8.1, 11, 1.5, 0.4)
                         End If
@@ -794,35 +794,35 @@ Public Class Cpt_A5_laser
                     ElseIf h >= 14 AndAlso h <= 15 Then '14時-16時
                         cls_d.stringLT("14～16時", w_hosei + 9.2, h_hosei + 3.6, 11, 1.5, 0.4)
                         cls_d.stringLT("14～16時", w_hosei + 9.2, h_hosei + 3.6 + 7.9, 11, 1.5, 0.4)
-                        If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                        If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         Else
                             cls_d.stringLT("14～16時", w_hosei + 9.2 + 9, h_hosei + 3.6 + 8.1, 11, 1.5, 0.4)
                         End If
                     ElseIf h >= 16 AndAlso h <= 17 Then '16時-18時指定
                         cls_d.stringLT("16～18時", w_hosei + 9.2, h_hosei + 3.6, 11, 1.5, 0.4)
                         cls_d.stringLT("16～18時", w_hosei + 9.2, h_hosei + 3.6 + 7.9, 11, 1.5, 0.4)
-                        If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                        If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         Else
                             cls_d.stringLT("16～18時", w_hosei + 9.2 + 9, h_hosei + 3.6 + 8.1, 11, 1.5, 0.4)
                         End If
                     ElseIf h >= 18 AndAlso h <= 19 Then '18時-20時指定
                         cls_d.stringLT("18～20時", w_hosei + 9.2, h_hosei + 3.6, 11, 1.5, 0.4)
                         cls_d.stringLT("18～20時", w_hosei + 9.2, h_hosei + 3.6 + 7.9, 11, 1.5, 0.4)
-                        If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                        If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         Else
                             cls_d.stringLT("18～20時", w_hosei + 9.2 + 9, h_hosei + 3.6 + 8.1, 11, 1.5, 0.4)
                         End If
                     ElseIf h >= 20 AndAlso h <= 21 Then '19時-21時指定
                         cls_d.stringLT("19～21時", w_hosei + 9.2, h_hosei + 3.6, 11, 1.5, 0.4)
                         cls_d.stringLT("19～21時", w_hosei + 9.2, h_hosei + 3.6 + 7.9, 11, 1.5, 0.4)
-                        If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                        If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         Else
                             cls_d.stringLT("19～21時", w_hosei + 9.2 + 9, h_hosei + 3.6 + 8.1, 11, 1.5, 0.4)
                         End If
                     Else
                         cls_d.stringLT("指定なし", w_hosei + 9.2, h_hosei + 3.6, 11, 1.5, 0.4)
                         cls_d.stringLT("指定なし", w_hosei + 9.2, h_hosei + 3.6 + 7.9, 11, 1.5, 0.4)
-                        If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                        If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                         Else
                             cls_d.stringLT("指定なし", w_hosei + 9.2 + 9, h_hosei + 3.6 + 8.1, 11, 1.5, 0.4)
                         End If
@@ -868,12 +868,12 @@ Public Class Cpt_A5_laser
             End If
 
             v = ""
-            v = BlankCheckValue(MDr("lcd"), 0)
+            v = BlankCheckValue(MDr("lcd"), TypeS.Str)
             cls_d.stringLT(v, w_hosei + 2.7, h_hosei + 8.45, 7, 1, 0.3) '左上
             cls_d.stringLT(v, w_hosei + 9.9, h_hosei + 8.43 + 5.2, 7, 1, 0.3) '右上
             cls_d.stringLT("0120-01-9625", w_hosei + 4.7, h_hosei + 8.45 + 5.2, 8, 2.2, 0.4)
 
-            If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+            If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
             Else
                 cls_d.stringLT(v, w_hosei + 8.7 + 9.8, h_hosei + 8 + 5.4, 8, 1, 0.3)
                 cls_d.stringLT("0120-01-9625", w_hosei + 8.7 + 9.8, h_hosei + 8.45 + 5.2, 8, 1.5, 0.3)
@@ -885,7 +885,7 @@ Public Class Cpt_A5_laser
             Dim dt1 As DateTime = DateTime.Today.AddDays(29)
             cls_d.stringLT(dt1.Year.ToString.Substring(2, 2) & "年" & dt1.Month.ToString("00") & "月" & dt1.Day.ToString("00") & "日迄", w_hosei + 3.3, h_hosei + 8.15, 7, 2.2, 0.4)
             '受取人住所、電話番号
-            v = "TEL." + BlankCheckValue(MDr("todoke_tel"), 0)
+            v = "TEL." + BlankCheckValue(MDr("todoke_tel"), TypeS.Str)
 
             ' From here on the right half of the sheet is drawn, starting near x 11.4. It prints
             ' the recipient, sender, items and tracking barcode once each, without copies.
@@ -894,27 +894,27 @@ Public Class Cpt_A5_laser
 
             v = ""
             '郵便番号（右）
-            If BlankCheckValue(MDr("todoke_zip"), 0) = "" Then
+            If BlankCheckValue(MDr("todoke_zip"), TypeS.Str) = "" Then
                 v = ""
             Else
-                v = "〒" & Mid(BlankCheckValue(MDr("todoke_zip"), 0), 1, 3) & "-" & Mid(BlankCheckValue(MDr("todoke_zip"), 0), 4)
+                v = "〒" & Mid(BlankCheckValue(MDr("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(MDr("todoke_zip"), TypeS.Str), 4)
             End If
             cls_d.stringLC(v, w_hosei + 11.4, h_hosei + 1.1, 12, 6.5, 0.5)
 
             '住所（右）
             v = ""
-            v = BlankCheckValue(MDr("todoke_add1"), 0) + vbCrLf + BlankCheckValue(MDr("todoke_add2"), 0)
+            v = BlankCheckValue(MDr("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(MDr("todoke_add2"), TypeS.Str)
             cls_d.stringLT(v, w_hosei + 11.4, h_hosei + 1.5, 12, 6.5, 1.1)
 
             '会社名２（右）
             v = ""
-            v = BlankCheckValue(MDr("todoke_name2"), 0)
+            v = BlankCheckValue(MDr("todoke_name2"), TypeS.Str)
             cls_d.stringLT(v, w_hosei + 11.4, h_hosei + 2.5, 11, 6.5, 0.5)
 
             '会社名（右）
             v = ""
-            v = BlankCheckValue(MDr("todoke_name"), 0) + " "
-            Select Case BlankCheckValue(MDr("todoke_keisyo"), 0)
+            v = BlankCheckValue(MDr("todoke_name"), TypeS.Str) + " "
+            Select Case BlankCheckValue(MDr("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     v = v & "様"
                 Case "002"
@@ -936,23 +936,23 @@ Public Class Cpt_A5_laser
                     '依頼主情報を表示する場合
                     Case "1"
                         '電話番号（左）
-                        cls_d.stringLT("TEL." + BlankCheckValue(MDr("irai_tel"), 0), w_hosei + 11.9, h_hosei + 3.6, 12, 2.2, 0.5)
+                        cls_d.stringLT("TEL." + BlankCheckValue(MDr("irai_tel"), TypeS.Str), w_hosei + 11.9, h_hosei + 3.6, 12, 2.2, 0.5)
 
                         '郵便番号（左）
-                        If BlankCheckValue(MDr("irai_zip"), 0) = "" Then
+                        If BlankCheckValue(MDr("irai_zip"), TypeS.Str) = "" Then
                             v = ""
                         Else
-                            v = "〒" & Mid(BlankCheckValue(MDr("irai_zip"), 0), 1, 3) & "-" & Mid(BlankCheckValue(MDr("irai_zip"), 0), 4)
+                            v = "〒" & Mid(BlankCheckValue(MDr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(MDr("irai_zip"), TypeS.Str), 4)
                         End If
                         cls_d.stringLT(v, w_hosei + 15.6, h_hosei + 3.6, 12, 1.2, 0.5)
 
                         '住所（左）
-                        v = BlankCheckValue(MDr("irai_add1"), 0)
-                        If BlankCheckValue(MDr("irai_add2"), 0).ToString <> "" Then
-                            v = v + vbCrLf + BlankCheckValue(MDr("irai_add2"), 0)
+                        v = BlankCheckValue(MDr("irai_add1"), TypeS.Str)
+                        If BlankCheckValue(MDr("irai_add2"), TypeS.Str).ToString <> "" Then
+                            v = v + vbCrLf + BlankCheckValue(MDr("irai_add2"), TypeS.Str)
                         End If
                         ' With a second name line, the address gets 0.7 instead of 1.1.
-                        If BlankCheckValue(MDr("irai_name2"), 0).ToString <> "" Then
+                        If BlankCheckValue(MDr("irai_name2"), TypeS.Str).ToString <> "" Then
                             cls_d.stringLT(v, w_hosei + 11.9, h_hosei + 3.9, 11, 6, 0.7)
                         Else
                             cls_d.stringLT(v, w_hosei + 11.9, h_hosei + 3.9, 11, 6, 1.1)
@@ -960,12 +960,12 @@ Public Class Cpt_A5_laser
 
 
                         '会社名２（左）
-                        v = BlankCheckValue(MDr("irai_name2"), 0)
+                        v = BlankCheckValue(MDr("irai_name2"), TypeS.Str)
                         cls_d.stringLT(v, w_hosei + 11.9, h_hosei + 4.6, 11, 6, 0.4)
 
                         '会社名（左）
-                        v = BlankCheckValue(MDr("irai_name"), 0) + " "
-                        Select Case BlankCheckValue(MDr("irai_keisyo"), 0)
+                        v = BlankCheckValue(MDr("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(MDr("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 v = v & "様"
                             Case "002"
@@ -980,65 +980,65 @@ Public Class Cpt_A5_laser
                     Case "2"
                         're．．．2005/10発払い電話番号が自社になっているため
                         '電話番号（左）
-                        cls_d.stringLT("TEL." + BlankCheckValue(MDr("company_tel"), 0), w_hosei + 11.9, h_hosei + 3.6, 12, 2.2, 0.5)
+                        cls_d.stringLT("TEL." + BlankCheckValue(MDr("company_tel"), TypeS.Str), w_hosei + 11.9, h_hosei + 3.6, 12, 2.2, 0.5)
 
                         '郵便番号（左）
-                        If BlankCheckValue(MDr("company_zip"), 0) = "" Then
+                        If BlankCheckValue(MDr("company_zip"), TypeS.Str) = "" Then
                             v = ""
                         Else
-                            v = "〒" & Mid(BlankCheckValue(MDr("company_zip"), 0), 1, 3) & "-" & Mid(BlankCheckValue(MDr("company_zip"), 0), 4)
+                            v = "〒" & Mid(BlankCheckValue(MDr("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(MDr("company_zip"), TypeS.Str), 4)
                         End If
                         cls_d.stringLT(v, w_hosei + 15.6, h_hosei + 3.6, 12, 1.2, 0.5)
 
                         '住所（左）
-                        v = BlankCheckValue(MDr("company_add1"), 0)
-                        If BlankCheckValue(MDr("company_add2"), 0).ToString <> "" Then
-                            v = v + vbCrLf + BlankCheckValue(MDr("company_add2"), 0)
+                        v = BlankCheckValue(MDr("company_add1"), TypeS.Str)
+                        If BlankCheckValue(MDr("company_add2"), TypeS.Str).ToString <> "" Then
+                            v = v + vbCrLf + BlankCheckValue(MDr("company_add2"), TypeS.Str)
                         End If
-                        If BlankCheckValue(MDr("company_name"), 0).ToString <> "" Then
+                        If BlankCheckValue(MDr("company_name"), TypeS.Str).ToString <> "" Then
                             cls_d.stringLT(v, w_hosei + 11.9, h_hosei + 3.9, 11, 6, 0.7)
                         Else
                             cls_d.stringLT(v, w_hosei + 11.9, h_hosei + 3.9, 11, 6, 1.1)
                         End If
 
                         '会社名２（左）
-                        v = BlankCheckValue(MDr("company_name"), 0)
+                        v = BlankCheckValue(MDr("company_name"), TypeS.Str)
                         cls_d.stringLT(v, w_hosei + 11.9, h_hosei + 4.6, 11, 6, 0.4)
 
                         '会社名（左）
-                        v = BlankCheckValue(MDr("daihyo_name"), 0) + " "
+                        v = BlankCheckValue(MDr("daihyo_name"), TypeS.Str) + " "
                         cls_d.stringLT(v, w_hosei + 11.9, h_hosei + 5, 11, 6, 0.5)
 
                 End Select
             Else
-                cls_d.stringLT("TEL." + BlankCheckValue(MDr("irai_tel"), 0), w_hosei + 11.9, h_hosei + 3.6, 12, 2.2, 0.5)
+                cls_d.stringLT("TEL." + BlankCheckValue(MDr("irai_tel"), TypeS.Str), w_hosei + 11.9, h_hosei + 3.6, 12, 2.2, 0.5)
 
                 '郵便番号（左）
-                If BlankCheckValue(MDr("irai_zip"), 0) = "" Then
+                If BlankCheckValue(MDr("irai_zip"), TypeS.Str) = "" Then
                     v = ""
                 Else
-                    v = "〒" & Mid(BlankCheckValue(MDr("irai_zip"), 0), 1, 3) & "-" & Mid(BlankCheckValue(MDr("irai_zip"), 0), 4)
+                    v = "〒" & Mid(BlankCheckValue(MDr("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(MDr("irai_zip"), TypeS.Str), 4)
                 End If
                 cls_d.stringLT(v, w_hosei + 15.6, h_hosei + 3.6, 12, 1.2, 0.5)
 
                 '住所（左）
-                v = BlankCheckValue(MDr("irai_add1"), 0)
-                If BlankCheckValue(MDr("irai_add2"), 0).ToString <> "" Then
-                    v = v + vbCrLf + BlankCheckValue(MDr("irai_add2"), 0)
+                v = BlankCheckValue(MDr("irai_add1"), TypeS.Str)
+                If BlankCheckValue(MDr("irai_add2"), TypeS.Str).ToString <> "" Then
+                    v = v + vbCrLf + BlankCheckValue(MDr("irai_add2"), TypeS.Str)
                 End If
-                If BlankCheckValue(MDr("irai_name2"), 0).ToString <> "" Then
+                If BlankCheckValue(MDr("irai_name2"), TypeS.Str).ToString <> "" Then
                     cls_d.stringLT(v, w_hosei + 11.9, h_hosei + 3.9, 11, 6, 0.7)
                 Else
                     cls_d.stringLT(v, w_hosei + 11.9, h_hosei + 3.9, 11, 6, 1.1)
                 End If
 
                 '会社名２（左）
-                v = BlankCheckValue(MDr("irai_name2"), 0)
+                v = BlankCheckValue(MDr("irai_name2"), TypeS.Str)
                 cls_d.stringLT(v, w_hosei + 11.9, h_hosei + 4.6, 11, 6, 0.4)
 
                 '会社名（左）
-                v = BlankCheckValue(MDr("irai_name"), 0) + " "
-                Select Case BlankCheckValue(MDr("irai_keisyo"), 0)
+                v = BlankCheckValue(MDr("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(MDr("irai_keisyo"), TypeS.Str)
                     Case "001"
                         v = v & "様"
                     Case "002"
@@ -1055,7 +1055,7 @@ Public Class Cpt_A5_laser
             v = ""
             If MDr("print_flg1").ToString = "1" Then
 
-                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name1"), 0) & IIf(BlankCheckValue(MDr("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su1"), 3).ToString), 0)
+                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name1"), 0) & IIf(BlankCheckValue(MDr("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su1"), 3).ToString), TypeS.Str)
                 cls_d.stringLT(v, w_hosei + 11.9, h_hosei + 5.5, 8, 5.6, 0.3)
 
             End If
@@ -1063,14 +1063,14 @@ Public Class Cpt_A5_laser
             v = ""
             If MDr("print_flg2").ToString = "1" Then
 
-                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name2"), 0) & IIf(BlankCheckValue(MDr("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su2"), 3).ToString), 0)
+                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name2"), 0) & IIf(BlankCheckValue(MDr("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su2"), 3).ToString), TypeS.Str)
                 cls_d.stringLT(v, w_hosei + 11.9, h_hosei + 5.8, 8, 5.6, 0.3)
 
             End If
             '商品名３
             v = ""
             If MDr("print_flg3").ToString = "1" Then
-                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name3"), 0) & IIf(BlankCheckValue(MDr("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su3"), 3).ToString), 0)
+                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name3"), 0) & IIf(BlankCheckValue(MDr("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su3"), 3).ToString), TypeS.Str)
                 cls_d.stringLT(v, w_hosei + 11.9, h_hosei + 6.1, 8, 5.6, 0.3)
 
             End If
@@ -1082,13 +1082,13 @@ Public Class Cpt_A5_laser
             '摘要欄
             v = ""
             If MDr("tekiyo_print_kbn").ToString = "1" Then
-                v = BlankCheckValue(MDr("tekiyo"), 0)
+                v = BlankCheckValue(MDr("tekiyo"), TypeS.Str)
                 cls_d.stringLT(v, w_hosei + 11.9, h_hosei + 6.4, 8, 5.6, 0.3)
             End If
             'のし欄
             v = ""
             If MDr("nosi_print_kbn").ToString = "1" Then
-                v = BlankCheckValue(MDr("nosi"), 0)
+                v = BlankCheckValue(MDr("nosi"), TypeS.Str)
                 cls_d.stringLT(v, w_hosei + 11.9, h_hosei + 6.7, 8, 5.6, 0.3)
             End If
 
@@ -1108,9 +1108,9 @@ Public Class Cpt_A5_laser
 
             If MDr("ukedt_print_kbn").ToString = "1" Then
 
-                cls_d.stringLT(BlankCheckValue(MDr("ukedt_yy"), 0).ToString.PadLeft(4, " "c).Substring(2, 2), w_hosei + 18.2, h_hosei + 0.6, 8, 0.4, 0.3) '年
-                cls_d.stringLT(BlankCheckValue(MDr("ukedt_mm"), 0).ToString.PadLeft(2, " "c), w_hosei + 18.8, h_hosei + 0.6, 8, 0.4, 0.3) '月
-                cls_d.stringLT(BlankCheckValue(MDr("ukedt_dd"), 0).ToString.PadLeft(2, " "c), w_hosei + 19.35, h_hosei + 0.6, 8, 0.4, 0.3) '日
+                cls_d.stringLT(BlankCheckValue(MDr("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), w_hosei + 18.2, h_hosei + 0.6, 8, 0.4, 0.3) '年
+                cls_d.stringLT(BlankCheckValue(MDr("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), w_hosei + 18.8, h_hosei + 0.6, 8, 0.4, 0.3) '月
+                cls_d.stringLT(BlankCheckValue(MDr("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), w_hosei + 19.35, h_hosei + 0.6, 8, 0.4, 0.3) '日
             End If
 
             If MDr("haitatu_print_kbn").ToString = "1" Then
@@ -1156,7 +1156,7 @@ Public Class Cpt_A5_laser
                     cls_d.stringCC("冷蔵", w_hosei + 18.7, h_hosei + 3.3, 1.3, 0.6, 12)
                     ' The third-copy mark follows the same haso_print_kbn and kakunin rule as the
                     ' text copies.
-                    If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                    If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                     Else
                         cls_d.wakufill(w_hosei + 9.9 + 9, h_hosei + 12.4, 1.1, 0.5)
                         cls_d.setbrushColor(Brushes.White)
@@ -1169,7 +1169,7 @@ Public Class Cpt_A5_laser
                     cls_d.wakufill(w_hosei + 18.8, h_hosei + 3.3, 1.1, 0.5)
                     cls_d.setbrushColor(Brushes.White)
                     cls_d.stringCC("冷凍", w_hosei + 18.7, h_hosei + 3.3, 1.3, 0.6, 12)
-                    If BlankCheckValue(MDr("haso_print_kbn"), 0).ToString = "1" Or kakunin = "on" Then
+                    If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
                     Else
                         cls_d.wakufill(w_hosei + 9.9 + 9, h_hosei + 12.4, 1.1, 0.5)
                         cls_d.setbrushColor(Brushes.White)
@@ -1189,7 +1189,7 @@ Public Class Cpt_A5_laser
 
 
             v = ""
-            v = BlankCheckValue(MDr("lcd"), 0)
+            v = BlankCheckValue(MDr("lcd"), TypeS.Str)
             cls_d.stringLT(v, w_hosei + 12.7, h_hosei + 7.55, 7, 1, 0.3) '左上
 
             cls_d.stringLT("0120-01-9625", w_hosei + 11.7, h_hosei + 8.1, 8, 2.2, 0.4)
@@ -1474,19 +1474,19 @@ Public Class Cpt_A5_laser
                     For Each dr As DataRow In fd.Tables(0).Rows
                         ' Only rows with prtno 151 are kept, and all other rows in the file are
                         ' ignored.
-                        If BlankCheckValue(dr("prtno"), 0).ToString = "151" Then
+                        If BlankCheckValue(dr("prtno"), TypeS.Str).ToString = "151" Then
                             ' str(9) declares ten elements, at indices 0 to 9.
                             Dim str(9) As String
-                            str(0) = BlankCheckValue(dr("prtno"), 0).ToString
-                            str(1) = BlankCheckValue(dr("x"), 0).ToString
-                            str(2) = BlankCheckValue(dr("y"), 0).ToString
-                            str(3) = BlankCheckValue(dr("x1"), 0).ToString
-                            str(4) = BlankCheckValue(dr("y1"), 0).ToString
-                            str(5) = BlankCheckValue(dr("wid"), 0).ToString
-                            str(6) = BlankCheckValue(dr("heig"), 0).ToString
-                            str(7) = BlankCheckValue(dr("syurui"), 0).ToString
-                            str(8) = BlankCheckValue(dr("moji"), 0).ToString
-                            str(9) = BlankCheckValue(dr("mojisize"), 0).ToString
+                            str(0) = BlankCheckValue(dr("prtno"), TypeS.Str).ToString
+                            str(1) = BlankCheckValue(dr("x"), TypeS.Str).ToString
+                            str(2) = BlankCheckValue(dr("y"), TypeS.Str).ToString
+                            str(3) = BlankCheckValue(dr("x1"), TypeS.Str).ToString
+                            str(4) = BlankCheckValue(dr("y1"), TypeS.Str).ToString
+                            str(5) = BlankCheckValue(dr("wid"), TypeS.Str).ToString
+                            str(6) = BlankCheckValue(dr("heig"), TypeS.Str).ToString
+                            str(7) = BlankCheckValue(dr("syurui"), TypeS.Str).ToString
+                            str(8) = BlankCheckValue(dr("moji"), TypeS.Str).ToString
+                            str(9) = BlankCheckValue(dr("mojisize"), TypeS.Str).ToString
                             fixprintdata.Add(str)
                         End If
 

@@ -337,7 +337,7 @@ Public Class Cpt_A5_laser_collect_a4
 
                 'サービスコード
                 Dim SeriveCode As String
-                If BlankCheckValue(dr("siwake_cd").ToString, 0) = "" Then
+                If BlankCheckValue(dr("siwake_cd").ToString, TypeS.Str) = "" Then
                     SeriveCode = ""
                 Else
                     ' A non-blank siwake_cd must have at least seven characters, and its first
@@ -380,7 +380,7 @@ Public Class Cpt_A5_laser_collect_a4
                 mDP.stringLT("TEL." + BlankCheckValue(dr("todoke_tel")), (x) + 1.6 + 9.8, (y) + 1.77 + 7.9, 1 * 9, 3.5, 0.5)
 
                 '〒
-                If BlankCheckValue(dr("todoke_zip"), 0) = "" Then
+                If BlankCheckValue(dr("todoke_zip"), TypeS.Str) = "" Then
                     msg1 = ""
                 Else
                     ' Example: "1234567" becomes "〒123-4567". Mid returns "" past the end, so a
@@ -392,22 +392,22 @@ Public Class Cpt_A5_laser_collect_a4
                 mDP.stringLT(msg1, (x) + 5.2 + 9.1, (y) + 1.77 + 7.9, 1 * 9, 2, 0.5)
 
                 '届け先住所
-                msg1 = BlankCheckValue(dr("todoke_add1"), 0) + vbCrLf + BlankCheckValue(dr("todoke_add2"), 0)
+                msg1 = BlankCheckValue(dr("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.Str)
                 mDP.stringLT(msg1, (x) + 1.6, (y) + 2.1, 1.1 * 10, 5, 1)
                 mDP.stringLT(msg1, (x) + 1.6, (y) + 2.1 + 7.9, 1 * 10, 7, 0.8)
                 mDP.stringLT(msg1, (x) + 1.6 + 9.8, (y) + 2.1 + 7.9, 1 * 10, 4, 0.8)
 
                 '届け先様方名
-                msg1 = BlankCheckValue(dr("todoke_name2"), 0)
+                msg1 = BlankCheckValue(dr("todoke_name2"), TypeS.Str)
                 mDP.stringLT(msg1, (x) + 1.6, (y) + 3.1, 1.1 * 10, 5, 0.5)
                 mDP.stringLT(msg1, (x) + 1.6, (y) + 2.9 + 7.9, 1 * 10, 7, 0.4)
                 mDP.stringLT(msg1, (x) + 1.6 + 9.8, (y) + 2.9 + 7.9, 1 * 10, 5.5, 0.4)
 
                 '届け先名
-                msg1 = BlankCheckValue(dr("todoke_name"), 0) + " "
+                msg1 = BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
                 ' 001 gives 様, 002 gives 御中 and 003 gives 先生. Any other code, blank included,
                 ' falls back to 様.
-                Select Case BlankCheckValue(dr("todoke_keisyo"), 0)
+                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                     Case "001" : msg1 = msg1 & "様"
                     Case "002" : msg1 = msg1 & "御中"
                     Case "003" : msg1 = msg1 & "先生"
@@ -432,7 +432,7 @@ Public Class Cpt_A5_laser_collect_a4
 
                             '依頼主
                             '〒
-                            If BlankCheckValue(dr("irai_zip"), 0) = "" Then
+                            If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                                 msg1 = ""
                             Else
                                 msg1 = "〒" & Mid(BlankCheckValue(dr("irai_zip")), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip")), 4)
@@ -442,20 +442,20 @@ Public Class Cpt_A5_laser_collect_a4
                             mDP.stringLT(msg1, (x) + 5.4 + 9, (y) + 4.2 + 7.4, 1 * 10, 1.2, 0.3)
 
                             '依頼主住所
-                            msg1 = BlankCheckValue(dr("irai_add1"), 0) + vbCrLf + BlankCheckValue(dr("irai_add2"), 0)
+                            msg1 = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                             mDP.stringLT(msg1, (x) + 1.9, (y) + 4.45, 1 * 10, 5, 0.6)
                             mDP.stringLT(msg1, (x) + 1.9, (y) + 4.5 + 7.4, 1 * 10, 7, 0.6)
                             mDP.stringLT(msg1, (x) + 1.9 + 10, (y) + 4.5 + 7.4, 1 * 10, 6, 0.5)
 
                             '依頼主様方名
-                            msg1 = BlankCheckValue(dr("irai_name2"), 0)
+                            msg1 = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                             mDP.stringLT(msg1, (x) + 1.9, (y) + 5.05, 1 * 10, 5, 0.3)
                             mDP.stringLT(msg1, (x) + 1.9, (y) + 5.1 + 7.4, 1 * 10, 7, 0.3)
                             mDP.stringLT(msg1, (x) + 1.9 + 10, (y) + 5.01 + 7.4, 1 * 10, 6, 0.3)
 
                             '依頼主名
-                            msg1 = BlankCheckValue(dr("irai_name"), 0) + " "
-                            Select Case BlankCheckValue(dr("irai_keisyo"), 0)
+                            msg1 = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                                 Case "001" : msg1 = msg1 & "様"
                                 Case "002" : msg1 = msg1 & "御中"
                                 Case "003" : msg1 = msg1 & "先生"
@@ -475,7 +475,7 @@ Public Class Cpt_A5_laser_collect_a4
 
                             '依頼主
                             '〒
-                            If BlankCheckValue(dr("company_zip"), 0) = "" Then
+                            If BlankCheckValue(dr("company_zip"), TypeS.Str) = "" Then
                                 msg1 = ""
                             Else
                                 msg1 = "〒" & Mid(BlankCheckValue(dr("company_zip")), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip")), 4)
@@ -485,19 +485,19 @@ Public Class Cpt_A5_laser_collect_a4
                             mDP.stringLT(msg1, (x) + 5.4 + 9, (y) + 4.2 + 7.4, 1 * 10, 1.2, 0.3)
 
                             '依頼主住所
-                            msg1 = BlankCheckValue(dr("company_add1"), 0) + vbCrLf + BlankCheckValue(dr("company_add2"), 0)
+                            msg1 = BlankCheckValue(dr("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Str)
                             mDP.stringLT(msg1, (x) + 1.9, (y) + 4.45, 1 * 10, 5, 0.6)
                             mDP.stringLT(msg1, (x) + 1.9, (y) + 4.5 + 7.4, 1 * 10, 7, 0.6)
                             mDP.stringLT(msg1, (x) + 1.9 + 10, (y) + 4.5 + 7.4, 1 * 10, 6, 0.5)
 
                             '依頼主様方名
-                            msg1 = BlankCheckValue(dr("company_name"), 0)
+                            msg1 = BlankCheckValue(dr("company_name"), TypeS.Str)
                             mDP.stringLT(msg1, (x) + 1.9, (y) + 5.05, 1 * 10, 5, 0.3)
                             mDP.stringLT(msg1, (x) + 1.9, (y) + 5.1 + 7.4, 1 * 10, 7, 0.3)
                             mDP.stringLT(msg1, (x) + 1.9 + 10, (y) + 5.01 + 7.4, 1 * 10, 6, 0.3)
 
                             '依頼主名
-                            msg1 = BlankCheckValue(dr("daihyo_name"), 0) + " "
+                            msg1 = BlankCheckValue(dr("daihyo_name"), TypeS.Str) + " "
                             mDP.stringLT(msg1, (x) + 1.9, (y) + 5.35, 1 * 10, 5, 0.3)
                             mDP.stringLT(msg1, (x) + 1.9, (y) + 5.4 + 7.4, 1 * 10, 7, 0.3)
                             mDP.stringLT(msg1, (x) + 1.9 + 10, (y) + 5.25 + 7.4, 1 * 10, 6, 0.3)
@@ -510,7 +510,7 @@ Public Class Cpt_A5_laser_collect_a4
 
                     '依頼主
                     '〒
-                    If BlankCheckValue(dr("irai_zip"), 0) = "" Then
+                    If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                         msg1 = ""
                     Else
                         msg1 = "〒" & Mid(BlankCheckValue(dr("irai_zip")), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip")), 4)
@@ -520,20 +520,20 @@ Public Class Cpt_A5_laser_collect_a4
                     mDP.stringLT(msg1, (x) + 5.4 + 9, (y) + 4.2 + 7.4, 1 * 10, 1.2, 0.3)
 
                     '依頼主住所
-                    msg1 = BlankCheckValue(dr("irai_add1"), 0) + vbCrLf + BlankCheckValue(dr("irai_add2"), 0)
+                    msg1 = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                     mDP.stringLT(msg1, (x) + 1.9, (y) + 4.45, 1 * 10, 5, 0.6)
                     mDP.stringLT(msg1, (x) + 1.9, (y) + 4.5 + 7.4, 1 * 10, 7, 0.6)
                     mDP.stringLT(msg1, (x) + 1.9 + 10, (y) + 4.5 + 7.4, 1 * 10, 6, 0.5)
 
                     '依頼主様方名
-                    msg1 = BlankCheckValue(dr("irai_name2"), 0)
+                    msg1 = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                     mDP.stringLT(msg1, (x) + 1.9, (y) + 5.05, 1 * 10, 5, 0.3)
                     mDP.stringLT(msg1, (x) + 1.9, (y) + 5.1 + 7.4, 1 * 10, 7, 0.3)
                     mDP.stringLT(msg1, (x) + 1.9 + 10, (y) + 5.01 + 7.4, 1 * 10, 6, 0.3)
 
                     '依頼主名
-                    msg1 = BlankCheckValue(dr("irai_name"), 0) + " "
-                    Select Case BlankCheckValue(dr("irai_keisyo"), 0)
+                    msg1 = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                         Case "001" : msg1 = msg1 & "様"
                         Case "002" : msg1 = msg1 & "御中"
                         Case "003" : msg1 = msg1 & "先生"
@@ -550,7 +550,7 @@ Public Class Cpt_A5_laser_collect_a4
                 ' suffix. Goods named from the KronekoB2 name columns carry quantity 0, so only
                 ' the name prints.
                 If dr("print_flg1").ToString = "1" Then
-                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name1")) & IIf(BlankCheckValue(dr("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), 3).ToString), 0)
+                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name1")) & IIf(BlankCheckValue(dr("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), 3).ToString), TypeS.Str)
                     mDP.stringLT(msg1, (x) + 1.9, (y) + 5.7, 1 * 10, 4, 0.45)
                     mDP.stringLT(msg1, (x) + 1.9, (y) + 5.7 + 7.4, 1 * 8, 7, 0.2)
                     mDP.stringLT(msg1, (x) + 1.9 + 10, (y) + 5.55 + 7.4, 1 * 8, 6, 0.2)
@@ -559,7 +559,7 @@ Public Class Cpt_A5_laser_collect_a4
                 '商品２
                 msg1 = ""
                 If dr("print_flg2").ToString = "1" Then
-                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name2")) & IIf(BlankCheckValue(dr("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), 3).ToString), 0)
+                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name2")) & IIf(BlankCheckValue(dr("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), 3).ToString), TypeS.Str)
                     mDP.stringLT(msg1, (x) + 1.9, (y) + 6.1, 1 * 10, 4, 0.45)
                     mDP.stringLT(msg1, (x) + 1.9, (y) + 5.9 + 7.4, 1 * 8, 7, 0.2)
                     mDP.stringLT(msg1, (x) + 1.9 + 10, (y) + 5.75 + 7.4, 1 * 8, 6, 0.2)
@@ -568,7 +568,7 @@ Public Class Cpt_A5_laser_collect_a4
                 '商品３
                 msg1 = ""
                 If dr("print_flg3").ToString = "1" Then
-                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name3")) & IIf(BlankCheckValue(dr("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), 3).ToString), 0)
+                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name3")) & IIf(BlankCheckValue(dr("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), 3).ToString), TypeS.Str)
                     mDP.stringLT(msg1, (x) + 1.9, (y) + 6.5, 1 * 10, 4, 0.45)
                     mDP.stringLT(msg1, (x) + 1.9, (y) + 6.1 + 7.4, 1 * 8, 7, 0.2)
                     mDP.stringLT(msg1, (x) + 1.9 + 10, (y) + 5.95 + 7.4, 1 * 8, 6, 0.2)
@@ -745,7 +745,7 @@ Public Class Cpt_A5_laser_collect_a4
                 ' This is the right-hand part of the slot. It holds one copy each of the
                 ' recipient, sender and goods, from x + 11.5 cm onward.
                 msg1 = ""
-                If BlankCheckValue(dr("todoke_zip"), 0) = "" Then
+                If BlankCheckValue(dr("todoke_zip"), TypeS.Str) = "" Then
                     msg1 = ""
                 Else
                     msg1 = "〒" & Mid(BlankCheckValue(dr("todoke_zip")), 1, 3) & "-" & Mid(BlankCheckValue(dr("todoke_zip")), 4)
@@ -754,18 +754,18 @@ Public Class Cpt_A5_laser_collect_a4
 
                 '届け先住所
                 msg1 = ""
-                msg1 = BlankCheckValue(dr("todoke_add1"), 0) + vbCrLf + BlankCheckValue(dr("todoke_add2"), 0)
+                msg1 = BlankCheckValue(dr("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("todoke_add2"), TypeS.Str)
                 mDP.stringLT(msg1, (x) + 11.5, (y) + 1.5, 1.2 * 10, 6.5, 1.6)
 
                 '届け先様方名
                 msg1 = ""
-                msg1 = BlankCheckValue(dr("todoke_name2"), 0)
+                msg1 = BlankCheckValue(dr("todoke_name2"), TypeS.Str)
                 mDP.stringLT(msg1, (x) + 11.5, (y) + 3, 1.1 * 10, 6.5, 0.5)
 
                 '届け先名
                 msg1 = ""
-                msg1 = BlankCheckValue(dr("todoke_name"), 0) + " "
-                Select Case BlankCheckValue(dr("todoke_keisyo"), 0)
+                msg1 = BlankCheckValue(dr("todoke_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(dr("todoke_keisyo"), TypeS.Str)
                     Case "001" : msg1 = msg1 & "様"
                     Case "002" : msg1 = msg1 & "御中"
                     Case "003" : msg1 = msg1 & "先生"
@@ -782,7 +782,7 @@ Public Class Cpt_A5_laser_collect_a4
                             mDP.stringLT("TEL." + BlankCheckValue(dr("irai_tel")), (x) + 11.9, (y) + 4.05, 1.1 * 10, 2.2, 0.5)
 
                             '〒
-                            If BlankCheckValue(dr("irai_zip"), 0) = "" Then
+                            If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                                 msg1 = ""
                             Else
                                 msg1 = "〒" & Mid(BlankCheckValue(dr("irai_zip")), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip")), 4)
@@ -790,17 +790,17 @@ Public Class Cpt_A5_laser_collect_a4
                             mDP.stringLT(msg1, (x) + 15.6, (y) + 4.05, 1.1 * 10, 1.2, 0.5)
 
                             '依頼主住所
-                            msg1 = BlankCheckValue(dr("irai_add1"), 0) + vbCrLf + BlankCheckValue(dr("irai_add2"), 0)
+                            msg1 = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                             mDP.stringLT(msg1, (x) + 11.9, (y) + 4.35, 1.1 * 10, 6, 0.7)
 
                             '依頼主様方名
-                            msg1 = BlankCheckValue(dr("irai_name2"), 0)
+                            msg1 = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                             mDP.stringLT(msg1, (x) + 11.9, (y) + 5.04, 1.1 * 10, 6, 0.4)
 
 
                             '依頼主名
-                            msg1 = BlankCheckValue(dr("irai_name"), 0) + " "
-                            Select Case BlankCheckValue(dr("irai_keisyo"), 0)
+                            msg1 = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                            Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                                 Case "001" : msg1 = msg1 & "様"
                                 Case "002" : msg1 = msg1 & "御中"
                                 Case "003" : msg1 = msg1 & "先生"
@@ -813,7 +813,7 @@ Public Class Cpt_A5_laser_collect_a4
 
                             '依頼主
                             '〒
-                            If BlankCheckValue(dr("company_zip"), 0) = "" Then
+                            If BlankCheckValue(dr("company_zip"), TypeS.Str) = "" Then
                                 msg1 = ""
                             Else
                                 msg1 = "〒" & Mid(BlankCheckValue(dr("company_zip")), 1, 3) & "-" & Mid(BlankCheckValue(dr("company_zip")), 4)
@@ -821,17 +821,17 @@ Public Class Cpt_A5_laser_collect_a4
                             mDP.stringLT(msg1, (x) + 15.6, (y) + 4.05, 1.1 * 10, 1.2, 0.5)
 
                             '依頼主住所
-                            msg1 = BlankCheckValue(dr("company_add1"), 0) + vbCrLf + BlankCheckValue(dr("company_add2"), 0)
+                            msg1 = BlankCheckValue(dr("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("company_add2"), TypeS.Str)
                             mDP.stringLT(msg1, (x) + 11.9, (y) + 4.35, 1.1 * 10, 6, 0.7)
 
                             '依頼主様方名
 
-                            msg1 = BlankCheckValue(dr("company_name"), 0)
+                            msg1 = BlankCheckValue(dr("company_name"), TypeS.Str)
                             mDP.stringLT(msg1, (x) + 11.9, (y) + 5.04, 1.1 * 10, 6, 0.4)
 
 
                             '依頼主名
-                            msg1 = BlankCheckValue(dr("daihyo_name"), 0) + " "
+                            msg1 = BlankCheckValue(dr("daihyo_name"), TypeS.Str) + " "
                             mDP.stringLT(msg1, (x) + 11.9, (y) + 5.43, 1.1 * 10, 6, 0.4)
                     End Select
                 Else
@@ -839,7 +839,7 @@ Public Class Cpt_A5_laser_collect_a4
 
                     '依頼主
                     '〒
-                    If BlankCheckValue(dr("irai_zip"), 0) = "" Then
+                    If BlankCheckValue(dr("irai_zip"), TypeS.Str) = "" Then
                         msg1 = ""
                     Else
                         msg1 = "〒" & Mid(BlankCheckValue(dr("irai_zip")), 1, 3) & "-" & Mid(BlankCheckValue(dr("irai_zip")), 4)
@@ -847,17 +847,17 @@ Public Class Cpt_A5_laser_collect_a4
                     mDP.stringLT(msg1, (x) + 15.6, (y) + 4.05, 1.1 * 10, 1.2, 0.5)
 
                     '依頼主住所
-                    msg1 = BlankCheckValue(dr("irai_add1"), 0) + vbCrLf + BlankCheckValue(dr("irai_add2"), 0)
+                    msg1 = BlankCheckValue(dr("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dr("irai_add2"), TypeS.Str)
                     mDP.stringLT(msg1, (x) + 11.9, (y) + 4.35, 1.1 * 10, 6, 0.7)
 
                     '依頼主様方名
-                    msg1 = BlankCheckValue(dr("irai_name2"), 0)
+                    msg1 = BlankCheckValue(dr("irai_name2"), TypeS.Str)
                     mDP.stringLT(msg1, (x) + 11.9, (y) + 5.04, 1.1 * 10, 6, 0.4)
 
 
                     '依頼主名
-                    msg1 = BlankCheckValue(dr("irai_name"), 0) + " "
-                    Select Case BlankCheckValue(dr("irai_keisyo"), 0)
+                    msg1 = BlankCheckValue(dr("irai_name"), TypeS.Str) + " "
+                    Select Case BlankCheckValue(dr("irai_keisyo"), TypeS.Str)
                         Case "001" : msg1 = msg1 & "様"
                         Case "002" : msg1 = msg1 & "御中"
                         Case "003" : msg1 = msg1 & "先生"
@@ -869,20 +869,20 @@ Public Class Cpt_A5_laser_collect_a4
                 '商品１
                 msg1 = ""
                 If dr("print_flg1").ToString = "1" Then
-                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name1")) & IIf(BlankCheckValue(dr("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), 3).ToString), 0)
+                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name1")) & IIf(BlankCheckValue(dr("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), 3).ToString), TypeS.Str)
                     mDP.stringLT(msg1, (x) + 11.9, (y) + 5.8, 0.8 * 10, 5.6, 0.25)
                 End If
 
                 '商品２
                 msg1 = ""
                 If dr("print_flg2").ToString = "1" Then
-                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name2")) & IIf(BlankCheckValue(dr("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), 3).ToString), 0)
+                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name2")) & IIf(BlankCheckValue(dr("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), 3).ToString), TypeS.Str)
                     mDP.stringLT(msg1, (x) + 11.9, (y) + 6.04, 0.8 * 10, 5.6, 0.25)
                 End If
                 '商品３
                 msg1 = ""
                 If dr("print_flg3").ToString = "1" Then
-                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name3")) & IIf(BlankCheckValue(dr("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), 3).ToString), 0)
+                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name3")) & IIf(BlankCheckValue(dr("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), 3).ToString), TypeS.Str)
                     mDP.stringLT(msg1, (x) + 11.9, (y) + 6.29, 0.8 * 10, 5.6, 0.25)
                 End If
 

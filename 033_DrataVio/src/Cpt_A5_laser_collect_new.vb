@@ -237,7 +237,7 @@ Public Class Cpt_A5_laser_collect_new
                     For Each row As DataRow In dsPrint.Tables(0).Rows
 
                         ' Only rows with prtno 152 are used for this form.
-                        If BlankCheckValue(row("prtno"), 0).ToString = "152" Then
+                        If BlankCheckValue(row("prtno"), TypeS.Str).ToString = "152" Then
 
                             Dim data As String()
                             ' Field order is fixed and is read by index in pd_PrintPage. 0 prtno,
@@ -245,18 +245,18 @@ Public Class Cpt_A5_laser_collect_new
                             ' text size.
                             data = CType(Array.CreateInstance(GetType(String), 10), String())
 
-                            data(0) = BlankCheckValue(row("prtno"), 0).ToString
-                            data(1) = BlankCheckValue(row("x"), 0).ToString
-                            data(2) = BlankCheckValue(row("y"), 0).ToString
-                            data(3) = BlankCheckValue(row("x1"), 0).ToString
-                            data(4) = BlankCheckValue(row("y1"), 0).ToString
+                            data(0) = BlankCheckValue(row("prtno"), TypeS.Str).ToString
+                            data(1) = BlankCheckValue(row("x"), TypeS.Str).ToString
+                            data(2) = BlankCheckValue(row("y"), TypeS.Str).ToString
+                            data(3) = BlankCheckValue(row("x1"), TypeS.Str).ToString
+                            data(4) = BlankCheckValue(row("y1"), TypeS.Str).ToString
 
-                            data(5) = BlankCheckValue(row("wid"), 0).ToString
-                            data(6) = BlankCheckValue(row("heig"), 0).ToString
+                            data(5) = BlankCheckValue(row("wid"), TypeS.Str).ToString
+                            data(6) = BlankCheckValue(row("heig"), TypeS.Str).ToString
 
-                            data(7) = BlankCheckValue(row("syurui"), 0).ToString
-                            data(8) = BlankCheckValue(row("moji"), 0).ToString
-                            data(9) = BlankCheckValue(row("mojisize"), 0).ToString
+                            data(7) = BlankCheckValue(row("syurui"), TypeS.Str).ToString
+                            data(8) = BlankCheckValue(row("moji"), TypeS.Str).ToString
+                            data(9) = BlankCheckValue(row("mojisize"), TypeS.Str).ToString
                             fixprintdata.Add(data)
 
                         End If

@@ -307,21 +307,21 @@ Public Class Cpt_laser_collect_hikae
                     For Each dr As DataRow In fixds.Tables(0).Rows
                         ' Only items whose prtno is 148 apply to this form; all others are
                         ' skipped.
-                        If BlankCheckValue(dr("prtno"), 0).ToString() = "148" Then
+                        If BlankCheckValue(dr("prtno"), TypeS.Str).ToString() = "148" Then
                             ' Field order: 0 prtno, 1 x, 2 y, 3 x1, 4 y1, 5 wid, 6 heig, 7 syurui,
                             ' 8 moji, 9 mojisize. The drawing code reads by index, so this order
                             ' must stay.
                             Dim strArr(9) As String
-                            strArr(0) = BlankCheckValue(dr("prtno"), 0).ToString()
-                            strArr(1) = BlankCheckValue(dr("x"), 0).ToString()
-                            strArr(2) = BlankCheckValue(dr("y"), 0).ToString()
-                            strArr(3) = BlankCheckValue(dr("x1"), 0).ToString()
-                            strArr(4) = BlankCheckValue(dr("y1"), 0).ToString()
-                            strArr(5) = BlankCheckValue(dr("wid"), 0).ToString()
-                            strArr(6) = BlankCheckValue(dr("heig"), 0).ToString()
-                            strArr(7) = BlankCheckValue(dr("syurui"), 0).ToString()
-                            strArr(8) = BlankCheckValue(dr("moji"), 0).ToString()
-                            strArr(9) = BlankCheckValue(dr("mojisize"), 0).ToString()
+                            strArr(0) = BlankCheckValue(dr("prtno"), TypeS.Str).ToString()
+                            strArr(1) = BlankCheckValue(dr("x"), TypeS.Str).ToString()
+                            strArr(2) = BlankCheckValue(dr("y"), TypeS.Str).ToString()
+                            strArr(3) = BlankCheckValue(dr("x1"), TypeS.Str).ToString()
+                            strArr(4) = BlankCheckValue(dr("y1"), TypeS.Str).ToString()
+                            strArr(5) = BlankCheckValue(dr("wid"), TypeS.Str).ToString()
+                            strArr(6) = BlankCheckValue(dr("heig"), TypeS.Str).ToString()
+                            strArr(7) = BlankCheckValue(dr("syurui"), TypeS.Str).ToString()
+                            strArr(8) = BlankCheckValue(dr("moji"), TypeS.Str).ToString()
+                            strArr(9) = BlankCheckValue(dr("mojisize"), TypeS.Str).ToString()
                             fixprintdata.Add(strArr)
                         End If
                     Next
@@ -440,7 +440,7 @@ Public Class Cpt_laser_collect_hikae
                 ' barcodes. It is reset per copy and must not be reused in between. A non-empty
                 ' value needs at least 12 characters, or Substring throws outside any Try and the
                 ' page fails. "111111111111" prints as "1111-1111-1111".
-                datastring = BlankCheckValue(newRow("toiawase"), 0)
+                datastring = BlankCheckValue(newRow("toiawase"), TypeS.Str)
                 If datastring <> "" Then
                     ld.stringLC(datastring.Substring(0, 4) & "-" & datastring.Substring(4, 4) & "-" & datastring.Substring(8, 4), nposx + 3.5, nposy, 11, 3, 0.7)
                 End If
@@ -477,23 +477,23 @@ Public Class Cpt_laser_collect_hikae
                 ' Left stub, top section: recipient. The same recipient and sender blocks repeat
                 ' lower down in the middle and lower sections, so a change to one block usually
                 ' needs the other two.
-                ld.stringLC("TEL." + BlankCheckValue(newRow("todoke_tel"), 0), nposx + 1, nposy + 0.7, 9, 2.5, 0.5)
-                If BlankCheckValue(newRow("todoke_zip"), 0) = "" Then
+                ld.stringLC("TEL." + BlankCheckValue(newRow("todoke_tel"), TypeS.Str), nposx + 1, nposy + 0.7, 9, 2.5, 0.5)
+                If BlankCheckValue(newRow("todoke_zip"), TypeS.Str) = "" Then
                     usestring = ""
                 Else
                     ' Postcode "9999999" prints as "〒999-9999". Mid returns only what exists, so a
                     ' short code does not throw.
-                    usestring = "〒" & Mid(BlankCheckValue(newRow("todoke_zip"), 0), 1, 3) & "-" & Mid(BlankCheckValue(newRow("todoke_zip"), 0), 4)
+                    usestring = "〒" & Mid(BlankCheckValue(newRow("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(newRow("todoke_zip"), TypeS.Str), 4)
                 End If
                 ld.stringLC(usestring, nposx + 1 + 3, nposy + 0.7, 9, 1.5, 0.5)
-                usestring = BlankCheckValue(newRow("todoke_add1"), 0) + vbCrLf + BlankCheckValue(newRow("todoke_add2"), 0)
+                usestring = BlankCheckValue(newRow("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(newRow("todoke_add2"), TypeS.Str)
                 ld.stringLT(usestring, nposx + 1, nposy + 1, 10, 4.6, 1.1)
-                usestring = BlankCheckValue(newRow("todoke_name2"), 0)
+                usestring = BlankCheckValue(newRow("todoke_name2"), TypeS.Str)
                 ld.stringLT(usestring, nposx + 1, nposy + 2.1, 10, 5, 0.4)
-                usestring = BlankCheckValue(newRow("todoke_name"), 0) + " "
+                usestring = BlankCheckValue(newRow("todoke_name"), TypeS.Str) + " "
                 ' Honorific by keisyo: "002" 御中, "003" 先生, and "001" or any other value 様. The
                 ' same table repeats in every name block.
-                Select Case BlankCheckValue(newRow("todoke_keisyo"), 0)
+                Select Case BlankCheckValue(newRow("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         usestring = usestring & "様"
                     Case "002"
@@ -509,19 +509,19 @@ Public Class Cpt_laser_collect_hikae
                 If newRow("irai_id").ToString = newRow("todoke_id").ToString Then
                     Select Case newRow("irai_print_kbn").ToString
                         Case "1"
-                            ld.stringLC("TEL." + BlankCheckValue(newRow("irai_tel"), 0), nposx + 1, nposy + 3.0, 8, 2.5, 0.3)
-                            If BlankCheckValue(newRow("irai_zip"), 0) = "" Then
+                            ld.stringLC("TEL." + BlankCheckValue(newRow("irai_tel"), TypeS.Str), nposx + 1, nposy + 3.0, 8, 2.5, 0.3)
+                            If BlankCheckValue(newRow("irai_zip"), TypeS.Str) = "" Then
                                 usestring = ""
                             Else
-                                usestring = "〒" & Mid(BlankCheckValue(newRow("irai_zip"), 0), 1, 3) & "-" & Mid(BlankCheckValue(newRow("irai_zip"), 0), 4)
+                                usestring = "〒" & Mid(BlankCheckValue(newRow("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(newRow("irai_zip"), TypeS.Str), 4)
                             End If
                             ld.stringLC(usestring, nposx + 1 + 3.2, nposy + 3.0, 8, 1.6, 0.3)
-                            usestring = BlankCheckValue(newRow("irai_add1"), 0) + vbCrLf + BlankCheckValue(newRow("irai_add2"), 0)
+                            usestring = BlankCheckValue(newRow("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(newRow("irai_add2"), TypeS.Str)
                             ld.stringLT(usestring, nposx + 1, nposy + 3.3, 9, 4.6, 0.6)
-                            usestring = BlankCheckValue(newRow("irai_name2"), 0)
+                            usestring = BlankCheckValue(newRow("irai_name2"), TypeS.Str)
                             ld.stringLT(usestring, nposx + 1, nposy + 3.9, 9, 4.6, 0.3)
-                            usestring = BlankCheckValue(newRow("irai_name"), 0) + " "
-                            Select Case BlankCheckValue(newRow("irai_keisyo"), 0)
+                            usestring = BlankCheckValue(newRow("irai_name"), TypeS.Str) + " "
+                            Select Case BlankCheckValue(newRow("irai_keisyo"), TypeS.Str)
                                 Case "001"
                                     usestring = usestring & "様"
                                 Case "002"
@@ -533,34 +533,34 @@ Public Class Cpt_laser_collect_hikae
                             End Select
                             ld.stringLT(usestring, nposx + 1, nposy + 4.3, 10, 5, 0.4)
                         Case "2"
-                            ld.stringLC("TEL." + BlankCheckValue(newRow("company_tel"), 0), nposx + 1, nposy + 3.0, 8, 2.5, 0.3)
-                            If BlankCheckValue(newRow("company_zip"), 0) = "" Then
+                            ld.stringLC("TEL." + BlankCheckValue(newRow("company_tel"), TypeS.Str), nposx + 1, nposy + 3.0, 8, 2.5, 0.3)
+                            If BlankCheckValue(newRow("company_zip"), TypeS.Str) = "" Then
                                 usestring = ""
                             Else
-                                usestring = "〒" & Mid(BlankCheckValue(newRow("company_zip"), 0), 1, 3) & "-" & Mid(BlankCheckValue(newRow("company_zip"), 0), 4)
+                                usestring = "〒" & Mid(BlankCheckValue(newRow("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(newRow("company_zip"), TypeS.Str), 4)
                             End If
                             ld.stringLC(usestring, nposx + 1 + 3.2, nposy + 3.0, 8, 1.6, 0.3)
-                            usestring = BlankCheckValue(newRow("company_add1"), 0) + vbCrLf + BlankCheckValue(newRow("company_add2"), 0)
+                            usestring = BlankCheckValue(newRow("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(newRow("company_add2"), TypeS.Str)
                             ld.stringLT(usestring, nposx + 1, nposy + 3.3, 9, 4.6, 0.6)
-                            usestring = BlankCheckValue(newRow("company_name"), 0)
+                            usestring = BlankCheckValue(newRow("company_name"), TypeS.Str)
                             ld.stringLT(usestring, nposx + 1, nposy + 3.9, 9, 4.6, 0.3)
-                            usestring = BlankCheckValue(newRow("daihyo_name"), 0) + " "
+                            usestring = BlankCheckValue(newRow("daihyo_name"), TypeS.Str) + " "
                             ld.stringLT(usestring, nposx + 1, nposy + 4.3, 10, 5, 0.4)
                     End Select
                 Else
-                    ld.stringLC("TEL." + BlankCheckValue(newRow("irai_tel"), 0), nposx + 1, nposy + 3.0, 8, 2.5, 0.3)
-                    If BlankCheckValue(newRow("irai_zip"), 0) = "" Then
+                    ld.stringLC("TEL." + BlankCheckValue(newRow("irai_tel"), TypeS.Str), nposx + 1, nposy + 3.0, 8, 2.5, 0.3)
+                    If BlankCheckValue(newRow("irai_zip"), TypeS.Str) = "" Then
                         usestring = ""
                     Else
-                        usestring = "〒" & Mid(BlankCheckValue(newRow("irai_zip"), 0), 1, 3) & "-" & Mid(BlankCheckValue(newRow("irai_zip"), 0), 4)
+                        usestring = "〒" & Mid(BlankCheckValue(newRow("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(newRow("irai_zip"), TypeS.Str), 4)
                     End If
                     ld.stringLC(usestring, nposx + 1 + 3.2, nposy + 3.0, 8, 1.6, 0.3)
-                    usestring = BlankCheckValue(newRow("irai_add1"), 0) + vbCrLf + BlankCheckValue(newRow("irai_add2"), 0)
+                    usestring = BlankCheckValue(newRow("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(newRow("irai_add2"), TypeS.Str)
                     ld.stringLT(usestring, nposx + 1, nposy + 3.3, 9, 4.6, 0.6)
-                    usestring = BlankCheckValue(newRow("irai_name2"), 0)
+                    usestring = BlankCheckValue(newRow("irai_name2"), TypeS.Str)
                     ld.stringLT(usestring, nposx + 1, nposy + 3.9, 9, 4.6, 0.3)
-                    usestring = BlankCheckValue(newRow("irai_name"), 0) + " "
-                    Select Case BlankCheckValue(newRow("irai_keisyo"), 0)
+                    usestring = BlankCheckValue(newRow("irai_name"), TypeS.Str) + " "
+                    Select Case BlankCheckValue(newRow("irai_keisyo"), TypeS.Str)
                         Case "001"
                             usestring = usestring & "様"
                         Case "002"
@@ -578,38 +578,38 @@ Public Class Cpt_laser_collect_hikae
                 ' Name plus " × quantity"; the quantity is left out when it is 0, as for KronekoB2
                 ' names.
                 If newRow("print_flg1").ToString() = "1" Then
-                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name1"), 0) & IIf(BlankCheckValue(newRow("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su1"), 3).ToString()), 0)
+                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name1"), 0) & IIf(BlankCheckValue(newRow("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su1"), 3).ToString()), TypeS.Str)
                     ld.stringLT(usehin, nposx + 1, nposy + 4.7, 7, 7, 0.25)
                 End If
                 usehin = ""
                 If newRow("print_flg2").ToString() = "1" Then
-                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name2"), 0) & IIf(BlankCheckValue(newRow("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su2"), 3).ToString()), 0)
+                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name2"), 0) & IIf(BlankCheckValue(newRow("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su2"), 3).ToString()), TypeS.Str)
                     ld.stringLT(usehin, nposx + 1, nposy + 4.9, 7, 7, 0.25)
                 End If
                 usehin = ""
                 If newRow("print_flg3").ToString() = "1" Then
-                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name3"), 0) & IIf(BlankCheckValue(newRow("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su3"), 3).ToString()), 0)
+                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name3"), 0) & IIf(BlankCheckValue(newRow("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su3"), 3).ToString()), TypeS.Str)
                     ld.stringLT(usehin, nposx + 1, nposy + 5.1, 7, 7, 0.25)
                 End If
                 usehin = ""
                 ' tekiyo and nosi share one line here, joined by "/" only when both have text. The
                 ' middle section prints them on separate lines.
                 If newRow("tekiyo_print_kbn").ToString() = "1" Then
-                    usehin = BlankCheckValue(newRow("tekiyo"), 0).ToString()
+                    usehin = BlankCheckValue(newRow("tekiyo"), TypeS.Str).ToString()
                 End If
                 If newRow("nosi_print_kbn").ToString() = "1" Then
                     If usehin = "" Then
-                        usehin = BlankCheckValue(newRow("nosi"), 0).ToString()
+                        usehin = BlankCheckValue(newRow("nosi"), TypeS.Str).ToString()
                     Else
-                        If BlankCheckValue(newRow("nosi"), 0).ToString() <> "" Then
-                            usehin += "/" & BlankCheckValue(newRow("nosi"), 0).ToString()
+                        If BlankCheckValue(newRow("nosi"), TypeS.Str).ToString() <> "" Then
+                            usehin += "/" & BlankCheckValue(newRow("nosi"), TypeS.Str).ToString()
                         End If
                     End If
                 End If
                 ld.stringLT(usehin, nposx + 1, nposy + 5.4, 7, 6, 0.25)
 
                 '現金表示
-                If BlankCheckValue(newRow("siwake_cd").ToString, 0) = "" Then
+                If BlankCheckValue(newRow("siwake_cd").ToString, TypeS.Str) = "" Then
                     usehin = ""
                 Else
                     usehin = newRow("siwake_cd").ToString.Substring(1, 6)
@@ -645,7 +645,7 @@ Public Class Cpt_laser_collect_hikae
                     Else
                         ' The middle pair must be digits. A non-numeric pair throws outside any
                         ' Try and stops the page.
-                        If Convert.ToInt64(BlankCheckValue(seisanki_2, 2)) <= 39 Then
+                        If Convert.ToInt64(BlankCheckValue(seisanki_2, TypeS.Num)) <= 39 Then
                             ld.stringLC("A", nposx + 7.5, nposy + 6.8, 25, 0.7, 1.2)
                         Else
                             ld.stringCC("■", nposx + 7.1, nposy + 7.4, 0.6, 0.4, 10)
@@ -664,19 +664,19 @@ Public Class Cpt_laser_collect_hikae
                         ld.stringCC("クール", nposx + 8.25, nposy + 6.7, 1.6, 0.3, 8)
                         ld.wakufillText("冷凍", Brushes.White, nposx + 8.25, nposy + 0.3 + 6.7, 1.6, 0.8, 18)
                 End Select
-                ld.stringLC("TEL." + BlankCheckValue(newRow("todoke_tel"), 0), nposx + 1, nposy + 7.9, 11, 3.5, 0.5)
-                If BlankCheckValue(newRow("todoke_zip"), 0) = "" Then
+                ld.stringLC("TEL." + BlankCheckValue(newRow("todoke_tel"), TypeS.Str), nposx + 1, nposy + 7.9, 11, 3.5, 0.5)
+                If BlankCheckValue(newRow("todoke_zip"), TypeS.Str) = "" Then
                     usestring = ""
                 Else
-                    usestring = "〒" & Mid(BlankCheckValue(newRow("todoke_zip"), 0), 1, 3) & "-" & Mid(BlankCheckValue(newRow("todoke_zip"), 0), 4)
+                    usestring = "〒" & Mid(BlankCheckValue(newRow("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(newRow("todoke_zip"), TypeS.Str), 4)
                 End If
                 ld.stringLC(usestring, nposx + 1 + 3.8, nposy + 8, 9, 1.5, 0.5)
-                usestring = BlankCheckValue(newRow("todoke_add1"), 0) + vbCrLf + BlankCheckValue(newRow("todoke_add2"), 0)
+                usestring = BlankCheckValue(newRow("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(newRow("todoke_add2"), TypeS.Str)
                 ld.stringLT(usestring, nposx + 1, nposy + 8.3, 10, 4.6, 1.1)
-                usestring = BlankCheckValue(newRow("todoke_name2"), 0)
+                usestring = BlankCheckValue(newRow("todoke_name2"), TypeS.Str)
                 ld.stringLT(usestring, nposx + 1, nposy + 9.4, 10, 5, 0.4)
-                usestring = BlankCheckValue(newRow("todoke_name"), 0) + " "
-                Select Case BlankCheckValue(newRow("todoke_keisyo"), 0)
+                usestring = BlankCheckValue(newRow("todoke_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(newRow("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         usestring = usestring & "様"
                     Case "002"
@@ -692,19 +692,19 @@ Public Class Cpt_laser_collect_hikae
                 If newRow("irai_id").ToString = newRow("todoke_id").ToString Then
                     Select Case newRow("irai_print_kbn").ToString
                         Case "1"
-                            ld.stringLC("TEL." + BlankCheckValue(newRow("irai_tel"), 0), nposx + 1, nposy + 10.3, 8, 2.5, 0.3)
-                            If BlankCheckValue(newRow("irai_zip"), 0) = "" Then
+                            ld.stringLC("TEL." + BlankCheckValue(newRow("irai_tel"), TypeS.Str), nposx + 1, nposy + 10.3, 8, 2.5, 0.3)
+                            If BlankCheckValue(newRow("irai_zip"), TypeS.Str) = "" Then
                                 usestring = ""
                             Else
-                                usestring = "〒" & Mid(BlankCheckValue(newRow("irai_zip"), 0), 1, 3) & "-" & Mid(BlankCheckValue(newRow("irai_zip"), 0), 4)
+                                usestring = "〒" & Mid(BlankCheckValue(newRow("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(newRow("irai_zip"), TypeS.Str), 4)
                             End If
                             ld.stringLC(usestring, nposx + 1 + 3.2, nposy + 10.3, 8, 1.6, 0.3)
-                            usestring = BlankCheckValue(newRow("irai_add1"), 0) + vbCrLf + BlankCheckValue(newRow("irai_add2"), 0)
+                            usestring = BlankCheckValue(newRow("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(newRow("irai_add2"), TypeS.Str)
                             ld.stringLT(usestring, nposx + 1, nposy + 10.6, 9, 4.6, 0.6)
-                            usestring = BlankCheckValue(newRow("irai_name2"), 0)
+                            usestring = BlankCheckValue(newRow("irai_name2"), TypeS.Str)
                             ld.stringLT(usestring, nposx + 1, nposy + 11.2, 9, 4.6, 0.3)
-                            usestring = BlankCheckValue(newRow("irai_name"), 0) + " "
-                            Select Case BlankCheckValue(newRow("irai_keisyo"), 0)
+                            usestring = BlankCheckValue(newRow("irai_name"), TypeS.Str) + " "
+                            Select Case BlankCheckValue(newRow("irai_keisyo"), TypeS.Str)
                                 Case "001"
                                     usestring = usestring & "様"
                                 Case "002"
@@ -716,34 +716,34 @@ Public Class Cpt_laser_collect_hikae
                             End Select
                             ld.stringLT(usestring, nposx + 1, nposy + 11.6, 10, 5, 0.4)
                         Case "2"
-                            ld.stringLC("TEL." + BlankCheckValue(newRow("company_tel"), 0), nposx + 1, nposy + 10.3, 8, 2.5, 0.3)
-                            If BlankCheckValue(newRow("company_zip"), 0) = "" Then
+                            ld.stringLC("TEL." + BlankCheckValue(newRow("company_tel"), TypeS.Str), nposx + 1, nposy + 10.3, 8, 2.5, 0.3)
+                            If BlankCheckValue(newRow("company_zip"), TypeS.Str) = "" Then
                                 usestring = ""
                             Else
-                                usestring = "〒" & Mid(BlankCheckValue(newRow("company_zip"), 0), 1, 3) & "-" & Mid(BlankCheckValue(newRow("company_zip"), 0), 4)
+                                usestring = "〒" & Mid(BlankCheckValue(newRow("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(newRow("company_zip"), TypeS.Str), 4)
                             End If
                             ld.stringLC(usestring, nposx + 1 + 3.2, nposy + 10.3, 8, 1.6, 0.3)
-                            usestring = BlankCheckValue(newRow("company_add1"), 0) + vbCrLf + BlankCheckValue(newRow("company_add2"), 0)
+                            usestring = BlankCheckValue(newRow("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(newRow("company_add2"), TypeS.Str)
                             ld.stringLT(usestring, nposx + 1, nposy + 10.6, 9, 4.6, 0.6)
-                            usestring = BlankCheckValue(newRow("company_name"), 0)
+                            usestring = BlankCheckValue(newRow("company_name"), TypeS.Str)
                             ld.stringLT(usestring, nposx + 1, nposy + 11.2, 9, 4.6, 0.3)
-                            usestring = BlankCheckValue(newRow("daihyo_name"), 0) + " "
+                            usestring = BlankCheckValue(newRow("daihyo_name"), TypeS.Str) + " "
                             ld.stringLT(usestring, nposx + 1, nposy + 11.6, 10, 5, 0.4)
                     End Select
                 Else
-                    ld.stringLC("TEL." + BlankCheckValue(newRow("irai_tel"), 0), nposx + 1, nposy + 10.3, 8, 2.5, 0.3)
-                    If BlankCheckValue(newRow("irai_zip"), 0) = "" Then
+                    ld.stringLC("TEL." + BlankCheckValue(newRow("irai_tel"), TypeS.Str), nposx + 1, nposy + 10.3, 8, 2.5, 0.3)
+                    If BlankCheckValue(newRow("irai_zip"), TypeS.Str) = "" Then
                         usestring = ""
                     Else
-                        usestring = "〒" & Mid(BlankCheckValue(newRow("irai_zip"), 0), 1, 3) & "-" & Mid(BlankCheckValue(newRow("irai_zip"), 0), 4)
+                        usestring = "〒" & Mid(BlankCheckValue(newRow("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(newRow("irai_zip"), TypeS.Str), 4)
                     End If
                     ld.stringLC(usestring, nposx + 1 + 3.2, nposy + 10.3, 8, 1.6, 0.3)
-                    usestring = BlankCheckValue(newRow("irai_add1"), 0) + vbCrLf + BlankCheckValue(newRow("irai_add2"), 0)
+                    usestring = BlankCheckValue(newRow("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(newRow("irai_add2"), TypeS.Str)
                     ld.stringLT(usestring, nposx + 1, nposy + 10.6, 9, 4.6, 0.6)
-                    usestring = BlankCheckValue(newRow("irai_name2"), 0)
+                    usestring = BlankCheckValue(newRow("irai_name2"), TypeS.Str)
                     ld.stringLT(usestring, nposx + 1, nposy + 11.2, 9, 4.6, 0.3)
-                    usestring = BlankCheckValue(newRow("irai_name"), 0) + " "
-                    Select Case BlankCheckValue(newRow("irai_keisyo"), 0)
+                    usestring = BlankCheckValue(newRow("irai_name"), TypeS.Str) + " "
+                    Select Case BlankCheckValue(newRow("irai_keisyo"), TypeS.Str)
                         Case "001"
                             usestring = usestring & "様"
                         Case "002"
@@ -760,23 +760,23 @@ Public Class Cpt_laser_collect_hikae
                 ld.stringLT("現金", nposx + 6, nposy + 10.7, 6, 4.6, 1.5)
 
                 If newRow("print_flg1").ToString() = "1" Then
-                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name1"), 0) & IIf(BlankCheckValue(newRow("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su1"), 3).ToString()), 0)
+                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name1"), 0) & IIf(BlankCheckValue(newRow("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su1"), 3).ToString()), TypeS.Str)
                     ld.stringLT(usehin, nposx + 1, nposy + 12, 8, 3.6, 0.45)
                 End If
                 If newRow("print_flg2").ToString() = "1" Then
-                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name2"), 0) & IIf(BlankCheckValue(newRow("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su2"), 3).ToString()), 0)
+                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name2"), 0) & IIf(BlankCheckValue(newRow("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su2"), 3).ToString()), TypeS.Str)
                     ld.stringLT(usehin, nposx + 1, nposy + 12.4, 8, 3.6, 0.45)
                 End If
                 If newRow("print_flg3").ToString() = "1" Then
-                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name3"), 0) & IIf(BlankCheckValue(newRow("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su3"), 3).ToString()), 0)
+                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name3"), 0) & IIf(BlankCheckValue(newRow("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su3"), 3).ToString()), TypeS.Str)
                     ld.stringLT(usehin, nposx + 1, nposy + 12.8, 8, 3.6, 0.45)
                 End If
                 If newRow("tekiyo_print_kbn").ToString() = "1" Then
-                    usehin = BlankCheckValue(newRow("tekiyo"), 0)
+                    usehin = BlankCheckValue(newRow("tekiyo"), TypeS.Str)
                     ld.stringLT(usehin, nposx + 1, nposy + 13.3, 8, 3.6, 0.6)
                 End If
                 If newRow("nosi_print_kbn").ToString() = "1" Then
-                    usehin = BlankCheckValue(newRow("nosi"), 0)
+                    usehin = BlankCheckValue(newRow("nosi"), TypeS.Str)
                     ld.stringLT(usehin, nposx + 1, nposy + 13.9, 8, 3.6, 0.3)
                 End If
 
@@ -799,9 +799,9 @@ Public Class Cpt_laser_collect_hikae
                 ' The year is padded to 4 and the month and day to 2 with spaces, so 5 prints as "
                 ' 5".
                 If newRow("ukedt_print_kbn").ToString() = "1" Then
-                    ld.stringCC(BlankCheckValue(newRow("ukedt_yy"), 0).ToString.PadLeft(4, " ") & "年" & _
-                                BlankCheckValue(newRow("ukedt_mm"), 0).ToString.PadLeft(2, " ") & "月" & _
-                                BlankCheckValue(newRow("ukedt_dd"), 0).ToString.PadLeft(2, " ") & "日", nposx + 7.5, nposy + 8.2, 2.5, 0.6, 8)
+                    ld.stringCC(BlankCheckValue(newRow("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " ") & "年" & _
+                                BlankCheckValue(newRow("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " ") & "月" & _
+                                BlankCheckValue(newRow("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " ") & "日", nposx + 7.5, nposy + 8.2, 2.5, 0.6, 8)
                 End If
 
                 If newRow("haitatu_print_kbn").ToString() = "1" Then
@@ -849,22 +849,22 @@ Public Class Cpt_laser_collect_hikae
                                         limitdate.Year.ToString.Substring(2, 2) & "年" & _
                                         limitdate.Month.ToString("00") & "月" & _
                                         limitdate.Day.ToString("00") & "日迄", nposx + 1, nposy + 14.3, 7, 3.5, 0.3)
-                usestring = BlankCheckValue(newRow("lcd"), 0)
+                usestring = BlankCheckValue(newRow("lcd"), TypeS.Str)
                 ld.stringLT("発店コード", nposx + 1, nposy + 14.6, 7, 1.7, 0.3)
                 ld.stringLT(usestring, nposx + 2.7, nposy + 14.6, 9, 2, 0.3)
-                ld.stringLC("TEL." + BlankCheckValue(newRow("todoke_tel"), 0), nposx + 1, nposy + 16.2, 11, 3.5, 0.5)
-                If BlankCheckValue(newRow("todoke_zip"), 0) = "" Then
+                ld.stringLC("TEL." + BlankCheckValue(newRow("todoke_tel"), TypeS.Str), nposx + 1, nposy + 16.2, 11, 3.5, 0.5)
+                If BlankCheckValue(newRow("todoke_zip"), TypeS.Str) = "" Then
                     usestring = ""
                 Else
-                    usestring = "〒" & Mid(BlankCheckValue(newRow("todoke_zip"), 0), 1, 3) & "-" & Mid(BlankCheckValue(newRow("todoke_zip"), 0), 4)
+                    usestring = "〒" & Mid(BlankCheckValue(newRow("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(newRow("todoke_zip"), TypeS.Str), 4)
                 End If
                 ld.stringLC(usestring, nposx + 1 + 3.8, nposy + 16.3, 9, 1.5, 0.5)
-                usestring = BlankCheckValue(newRow("todoke_add1"), 0) + vbCrLf + BlankCheckValue(newRow("todoke_add2"), 0)
+                usestring = BlankCheckValue(newRow("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(newRow("todoke_add2"), TypeS.Str)
                 ld.stringLT(usestring, nposx + 1, nposy + 16.6, 10, 4.6, 1.1)
-                usestring = BlankCheckValue(newRow("todoke_name2"), 0)
+                usestring = BlankCheckValue(newRow("todoke_name2"), TypeS.Str)
                 ld.stringLT(usestring, nposx + 1, nposy + 17.7, 10, 5, 0.4)
-                usestring = BlankCheckValue(newRow("todoke_name"), 0) + " "
-                Select Case BlankCheckValue(newRow("todoke_keisyo"), 0)
+                usestring = BlankCheckValue(newRow("todoke_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(newRow("todoke_keisyo"), TypeS.Str)
                     Case "001"
                         usestring = usestring & "様"
                     Case "002"
@@ -880,19 +880,19 @@ Public Class Cpt_laser_collect_hikae
                 If newRow("irai_id").ToString = newRow("todoke_id").ToString Then
                     Select Case newRow("irai_print_kbn").ToString
                         Case "1"
-                            ld.stringLC("TEL." + BlankCheckValue(newRow("irai_tel"), 0), nposx + 1, nposy + 18.6, 8, 2.5, 0.3)
-                            If BlankCheckValue(newRow("irai_zip"), 0) = "" Then
+                            ld.stringLC("TEL." + BlankCheckValue(newRow("irai_tel"), TypeS.Str), nposx + 1, nposy + 18.6, 8, 2.5, 0.3)
+                            If BlankCheckValue(newRow("irai_zip"), TypeS.Str) = "" Then
                                 usestring = ""
                             Else
-                                usestring = "〒" & Mid(BlankCheckValue(newRow("irai_zip"), 0), 1, 3) & "-" & Mid(BlankCheckValue(newRow("irai_zip"), 0), 4)
+                                usestring = "〒" & Mid(BlankCheckValue(newRow("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(newRow("irai_zip"), TypeS.Str), 4)
                             End If
                             ld.stringLC(usestring, nposx + 1 + 3.2, nposy + 18.6, 8, 1.6, 0.3)
-                            usestring = BlankCheckValue(newRow("irai_add1"), 0) + vbCrLf + BlankCheckValue(newRow("irai_add2"), 0)
+                            usestring = BlankCheckValue(newRow("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(newRow("irai_add2"), TypeS.Str)
                             ld.stringLT(usestring, nposx + 1, nposy + 18.9, 9, 4.6, 0.6)
-                            usestring = BlankCheckValue(newRow("irai_name2"), 0)
+                            usestring = BlankCheckValue(newRow("irai_name2"), TypeS.Str)
                             ld.stringLT(usestring, nposx + 1, nposy + 19.5, 9, 4.6, 0.3)
-                            usestring = BlankCheckValue(newRow("irai_name"), 0) + " "
-                            Select Case BlankCheckValue(newRow("irai_keisyo"), 0)
+                            usestring = BlankCheckValue(newRow("irai_name"), TypeS.Str) + " "
+                            Select Case BlankCheckValue(newRow("irai_keisyo"), TypeS.Str)
                                 Case "001"
                                     usestring = usestring & "様"
                                 Case "002"
@@ -904,34 +904,34 @@ Public Class Cpt_laser_collect_hikae
                             End Select
                             ld.stringLT(usestring, nposx + 1, nposy + 19.8, 10, 5, 0.4)
                         Case "2"
-                            ld.stringLC("TEL." + BlankCheckValue(newRow("company_tel"), 0), nposx + 1, nposy + 18.6, 8, 2.5, 0.3)
-                            If BlankCheckValue(newRow("company_zip"), 0) = "" Then
+                            ld.stringLC("TEL." + BlankCheckValue(newRow("company_tel"), TypeS.Str), nposx + 1, nposy + 18.6, 8, 2.5, 0.3)
+                            If BlankCheckValue(newRow("company_zip"), TypeS.Str) = "" Then
                                 usestring = ""
                             Else
-                                usestring = "〒" & Mid(BlankCheckValue(newRow("company_zip"), 0), 1, 3) & "-" & Mid(BlankCheckValue(newRow("company_zip"), 0), 4)
+                                usestring = "〒" & Mid(BlankCheckValue(newRow("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(newRow("company_zip"), TypeS.Str), 4)
                             End If
                             ld.stringLC(usestring, nposx + 1 + 3.2, nposy + 18.6, 8, 1.6, 0.3)
-                            usestring = BlankCheckValue(newRow("company_add1"), 0) + vbCrLf + BlankCheckValue(newRow("company_add2"), 0)
+                            usestring = BlankCheckValue(newRow("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(newRow("company_add2"), TypeS.Str)
                             ld.stringLT(usestring, nposx + 1, nposy + 18.9, 9, 4.6, 0.6)
-                            usestring = BlankCheckValue(newRow("company_name"), 0)
+                            usestring = BlankCheckValue(newRow("company_name"), TypeS.Str)
                             ld.stringLT(usestring, nposx + 1, nposy + 19.5, 9, 4.6, 0.3)
-                            usestring = BlankCheckValue(newRow("daihyo_name"), 0) + " "
+                            usestring = BlankCheckValue(newRow("daihyo_name"), TypeS.Str) + " "
                             ld.stringLT(usestring, nposx + 1, nposy + 19.8, 10, 5, 0.4)
                     End Select
                 Else
-                    ld.stringLC("TEL." + BlankCheckValue(newRow("irai_tel"), 0), nposx + 1, nposy + 18.6, 8, 2.5, 0.3)
-                    If BlankCheckValue(newRow("irai_zip"), 0) = "" Then
+                    ld.stringLC("TEL." + BlankCheckValue(newRow("irai_tel"), TypeS.Str), nposx + 1, nposy + 18.6, 8, 2.5, 0.3)
+                    If BlankCheckValue(newRow("irai_zip"), TypeS.Str) = "" Then
                         usestring = ""
                     Else
-                        usestring = "〒" & Mid(BlankCheckValue(newRow("irai_zip"), 0), 1, 3) & "-" & Mid(BlankCheckValue(newRow("irai_zip"), 0), 4)
+                        usestring = "〒" & Mid(BlankCheckValue(newRow("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(newRow("irai_zip"), TypeS.Str), 4)
                     End If
                     ld.stringLC(usestring, nposx + 1 + 3.2, nposy + 18.6, 8, 1.6, 0.3)
-                    usestring = BlankCheckValue(newRow("irai_add1"), 0) + vbCrLf + BlankCheckValue(newRow("irai_add2"), 0)
+                    usestring = BlankCheckValue(newRow("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(newRow("irai_add2"), TypeS.Str)
                     ld.stringLT(usestring, nposx + 1, nposy + 18.9, 9, 4.6, 0.6)
-                    usestring = BlankCheckValue(newRow("irai_name2"), 0)
+                    usestring = BlankCheckValue(newRow("irai_name2"), TypeS.Str)
                     ld.stringLT(usestring, nposx + 1, nposy + 19.5, 9, 4.6, 0.3)
-                    usestring = BlankCheckValue(newRow("irai_name"), 0) + " "
-                    Select Case BlankCheckValue(newRow("irai_keisyo"), 0)
+                    usestring = BlankCheckValue(newRow("irai_name"), TypeS.Str) + " "
+                    Select Case BlankCheckValue(newRow("irai_keisyo"), TypeS.Str)
                         Case "001"
                             usestring = usestring & "様"
                         Case "002"
@@ -947,30 +947,30 @@ Public Class Cpt_laser_collect_hikae
 
                 usehin = ""
                 If newRow("print_flg1").ToString() = "1" Then
-                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name1"), 0) & IIf(BlankCheckValue(newRow("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su1"), 3).ToString()), 0)
+                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name1"), 0) & IIf(BlankCheckValue(newRow("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su1"), 3).ToString()), TypeS.Str)
                     ld.stringLT(usehin, nposx + 1, nposy + 20.3, 7, 7, 0.25)
                 End If
                 usehin = ""
                 If newRow("print_flg2").ToString() = "1" Then
-                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name2"), 0) & IIf(BlankCheckValue(newRow("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su2"), 3).ToString()), 0)
+                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name2"), 0) & IIf(BlankCheckValue(newRow("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su2"), 3).ToString()), TypeS.Str)
                     ld.stringLT(usehin, nposx + 1, nposy + 20.5, 7, 7, 0.25)
                 End If
                 usehin = ""
                 If newRow("print_flg3").ToString() = "1" Then
-                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name3"), 0) & IIf(BlankCheckValue(newRow("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su3"), 3).ToString()), 0)
+                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name3"), 0) & IIf(BlankCheckValue(newRow("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su3"), 3).ToString()), TypeS.Str)
 
                     ld.stringLT(usehin, nposx + 1, nposy + 20.7, 7, 7, 0.25)
                 End If
                 usehin = ""
                 If newRow("tekiyo_print_kbn").ToString() = "1" Then
-                    usehin = BlankCheckValue(newRow("tekiyo"), 0).ToString()
+                    usehin = BlankCheckValue(newRow("tekiyo"), TypeS.Str).ToString()
                 End If
                 If newRow("nosi_print_kbn").ToString() = "1" Then
                     If usehin = "" Then
-                        usehin = BlankCheckValue(newRow("nosi"), 0).ToString()
+                        usehin = BlankCheckValue(newRow("nosi"), TypeS.Str).ToString()
                     Else
-                        If BlankCheckValue(newRow("nosi"), 0).ToString() <> "" Then
-                            usehin += "/" & BlankCheckValue(newRow("nosi"), 0).ToString()
+                        If BlankCheckValue(newRow("nosi"), TypeS.Str).ToString() <> "" Then
+                            usehin += "/" & BlankCheckValue(newRow("nosi"), TypeS.Str).ToString()
                         End If
                     End If
                 End If
@@ -992,9 +992,9 @@ Public Class Cpt_laser_collect_hikae
                 End If
 
                 If newRow("ukedt_print_kbn").ToString() = "1" Then
-                    ld.stringCC(BlankCheckValue(newRow("ukedt_yy"), 0).ToString.PadLeft(4, " ") & "年" & _
-                                BlankCheckValue(newRow("ukedt_mm"), 0).ToString.PadLeft(2, " ") & "月" & _
-                                BlankCheckValue(newRow("ukedt_dd"), 0).ToString.PadLeft(2, " ") & "日", nposx + 7.5, nposy + 16.6, 2.5, 0.6, 8)
+                    ld.stringCC(BlankCheckValue(newRow("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " ") & "年" & _
+                                BlankCheckValue(newRow("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " ") & "月" & _
+                                BlankCheckValue(newRow("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " ") & "日", nposx + 7.5, nposy + 16.6, 2.5, 0.6, 8)
                 End If
 
                 If newRow("haitatu_print_kbn").ToString() = "1" Then
@@ -1030,7 +1030,7 @@ Public Class Cpt_laser_collect_hikae
                         ld.wakufillText("冷凍", Brushes.White, nposx + 7.4, nposy + 19.2, 1.1, 0.6, 12)
                         ld.stringLC("なるべく早く冷凍室にお入れ下さい。", nposx + 8.6, nposy + 19.2, 5, 1.1, 0.6)
                 End Select
-                usestring = BlankCheckValue(newRow("lcd"), 0)
+                usestring = BlankCheckValue(newRow("lcd"), TypeS.Str)
                 ld.stringLT("発店コード " & usestring, nposx + 7.3, nposy + 21, 8, 2.5, 0.3)
 
                 ' The receipt number denno-sort_no always prints on the second copy, and on the

@@ -497,15 +497,15 @@ Public Class Frm_search_cust
                         DMDL.AddRows(rowcnt, 1)
                         ' Empty values are skipped, so those cells stay Nothing rather than
                         ' holding an empty string.
-                        If BlankCheckValue(reader("Customer_name"), 0) <> "" Then DMDL.SetValue(rowcnt, 1, BlankCheckValue(reader("Customer_name"), 0))
-                        If BlankCheckValue(reader("Customer_name2"), 0) <> "" Then DMDL.SetValue(rowcnt, 2, BlankCheckValue(reader("Customer_name2"), 0))
-                        If BlankCheckValue(reader("Customer_kana"), 0) <> "" Then DMDL.SetValue(rowcnt, 3, BlankCheckValue(reader("Customer_kana"), 0))
-                        If BlankCheckValue(reader("Customer_zip"), 0) <> "" Then DMDL.SetValue(rowcnt, 4, reader("Customer_zip"))
-                        If BlankCheckValue(reader("Customer_add1"), 0) <> "" Then DMDL.SetValue(rowcnt, 5, BlankCheckValue(reader("Customer_add1"), 0))
-                        If BlankCheckValue(reader("Customer_add2"), 0) <> "" Then DMDL.SetValue(rowcnt, 6, BlankCheckValue(reader("Customer_add2"), 0))
-                        If BlankCheckValue(reader("Customer_add3"), 0) <> "" Then DMDL.SetValue(rowcnt, 7, BlankCheckValue(reader("Customer_add3"), 0))
-                        If BlankCheckValue(reader("Customer_tel"), 0) <> "" Then DMDL.SetValue(rowcnt, 8, BlankCheckValue(reader("Customer_tel"), 0))
-                        If BlankCheckValue(reader("Customer_fax"), 0) <> "" Then DMDL.SetValue(rowcnt, 9, BlankCheckValue(reader("Customer_fax"), 0))
+                        If BlankCheckValue(reader("Customer_name"), TypeS.Str) <> "" Then DMDL.SetValue(rowcnt, 1, BlankCheckValue(reader("Customer_name"), TypeS.Str))
+                        If BlankCheckValue(reader("Customer_name2"), TypeS.Str) <> "" Then DMDL.SetValue(rowcnt, 2, BlankCheckValue(reader("Customer_name2"), TypeS.Str))
+                        If BlankCheckValue(reader("Customer_kana"), TypeS.Str) <> "" Then DMDL.SetValue(rowcnt, 3, BlankCheckValue(reader("Customer_kana"), TypeS.Str))
+                        If BlankCheckValue(reader("Customer_zip"), TypeS.Str) <> "" Then DMDL.SetValue(rowcnt, 4, reader("Customer_zip"))
+                        If BlankCheckValue(reader("Customer_add1"), TypeS.Str) <> "" Then DMDL.SetValue(rowcnt, 5, BlankCheckValue(reader("Customer_add1"), TypeS.Str))
+                        If BlankCheckValue(reader("Customer_add2"), TypeS.Str) <> "" Then DMDL.SetValue(rowcnt, 6, BlankCheckValue(reader("Customer_add2"), TypeS.Str))
+                        If BlankCheckValue(reader("Customer_add3"), TypeS.Str) <> "" Then DMDL.SetValue(rowcnt, 7, BlankCheckValue(reader("Customer_add3"), TypeS.Str))
+                        If BlankCheckValue(reader("Customer_tel"), TypeS.Str) <> "" Then DMDL.SetValue(rowcnt, 8, BlankCheckValue(reader("Customer_tel"), TypeS.Str))
+                        If BlankCheckValue(reader("Customer_fax"), TypeS.Str) <> "" Then DMDL.SetValue(rowcnt, 9, BlankCheckValue(reader("Customer_fax"), TypeS.Str))
                         If reader("send_flg").ToString = "1" Then
                             DMDL.SetValue(rowcnt, 10, True)
                         Else
@@ -527,18 +527,18 @@ Public Class Frm_search_cust
                         If reader("cust_bunrui").ToString <> Nothing Then
                             DMDL.SetValue(rowcnt, 13, reader("cust_bunrui").ToString)
                         End If
-                        If BlankCheckValue(reader("cust_memo"), 0) <> "" Then DMDL.SetValue(rowcnt, 14, BlankCheckValue(reader("cust_memo"), 0))
+                        If BlankCheckValue(reader("cust_memo"), TypeS.Str) <> "" Then DMDL.SetValue(rowcnt, 14, BlankCheckValue(reader("cust_memo"), TypeS.Str))
                         ' A row without a priority keeps column 16 locked, so its priority comment
                         ' can only be typed once a priority is chosen.
-                        If BlankCheckValue(reader("priority_cd"), 0) <> "" Then
-                            DMDL.SetValue(rowcnt, 15, BlankCheckValue(reader("priority_cd"), 0))
+                        If BlankCheckValue(reader("priority_cd"), TypeS.Str) <> "" Then
+                            DMDL.SetValue(rowcnt, 15, BlankCheckValue(reader("priority_cd"), TypeS.Str))
                             fps_list.Cells(rowcnt, 16).Locked = False
 
                         Else
                             fps_list.Cells(rowcnt, 16).Locked = True
                         End If
 
-                        If BlankCheckValue(reader("priority_comment"), 0) <> "" Then DMDL.SetValue(rowcnt, 16, BlankCheckValue(reader("priority_comment"), 0))
+                        If BlankCheckValue(reader("priority_comment"), TypeS.Str) <> "" Then DMDL.SetValue(rowcnt, 16, BlankCheckValue(reader("priority_comment"), TypeS.Str))
                         ' Column 17 shows the id zero-padded, e.g. 42 becomes "000042". Column 18
                         ' keeps the raw id that update, delete and the edit form use.
                         DMDL.SetValue(rowcnt, 17, CType(reader("Customer_id"), Long).ToString("000000"))
@@ -546,10 +546,10 @@ Public Class Frm_search_cust
                         ' Column 19 is the per-row change flag. It is 0 on load and set to 1 by
                         ' EditModeOff, and ue_update writes only rows holding 1.
                         DMDL.SetValue(rowcnt, 19, 0)
-                        If BlankCheckValue(reader("keisyo"), 0) <> "" Then DMDL.SetValue(rowcnt, 20, BlankCheckValue(reader("keisyo"), 0))
+                        If BlankCheckValue(reader("keisyo"), TypeS.Str) <> "" Then DMDL.SetValue(rowcnt, 20, BlankCheckValue(reader("keisyo"), TypeS.Str))
                         ' colorcd is read as an HTML color string. A value ColorTranslator cannot
                         ' parse is ignored, and the row keeps the alternating colors.
-                        If BlankCheckValue(reader("colorcd"), 0) <> "" Then
+                        If BlankCheckValue(reader("colorcd"), TypeS.Str) <> "" Then
                             Dim setcol = ""
                             setcol = reader("colorcd").ToString
                             Try
@@ -649,15 +649,15 @@ Public Class Frm_search_cust
                     Dim custid As Long = fps_list.Cells(cnt, 18).Value
 
                     Dim cls_cust As New cls.Cls_customer
-                    cls_cust.Cname = BlankCheckValue(fps_list.Cells(cnt, 1).Value, 0)
-                    cls_cust.Cname2 = BlankCheckValue(fps_list.Cells(cnt, 2).Value, 0)
-                    cls_cust.Ckana = BlankCheckValue(fps_list.Cells(cnt, 3).Value, 0)
-                    cls_cust.Czip = BlankCheckValue(fps_list.Cells(cnt, 4).Value, 0)
-                    cls_cust.Cadd1 = BlankCheckValue(fps_list.Cells(cnt, 5).Value, 0)
-                    cls_cust.Cadd2 = BlankCheckValue(fps_list.Cells(cnt, 6).Value, 0)
-                    cls_cust.Cadd3 = BlankCheckValue(fps_list.Cells(cnt, 7).Value, 0)
-                    cls_cust.Ctel = BlankCheckValue(fps_list.Cells(cnt, 8).Value, 0)
-                    cls_cust.Cfax = BlankCheckValue(fps_list.Cells(cnt, 9).Value, 0)
+                    cls_cust.Cname = BlankCheckValue(fps_list.Cells(cnt, 1).Value, TypeS.Str)
+                    cls_cust.Cname2 = BlankCheckValue(fps_list.Cells(cnt, 2).Value, TypeS.Str)
+                    cls_cust.Ckana = BlankCheckValue(fps_list.Cells(cnt, 3).Value, TypeS.Str)
+                    cls_cust.Czip = BlankCheckValue(fps_list.Cells(cnt, 4).Value, TypeS.Str)
+                    cls_cust.Cadd1 = BlankCheckValue(fps_list.Cells(cnt, 5).Value, TypeS.Str)
+                    cls_cust.Cadd2 = BlankCheckValue(fps_list.Cells(cnt, 6).Value, TypeS.Str)
+                    cls_cust.Cadd3 = BlankCheckValue(fps_list.Cells(cnt, 7).Value, TypeS.Str)
+                    cls_cust.Ctel = BlankCheckValue(fps_list.Cells(cnt, 8).Value, TypeS.Str)
+                    cls_cust.Cfax = BlankCheckValue(fps_list.Cells(cnt, 9).Value, TypeS.Str)
 
                     If fps_list.Cells(cnt, 10).Value Then
                         cls_cust.Csendflg = "1"
@@ -675,19 +675,19 @@ Public Class Frm_search_cust
                         cls_cust.Cseikyuflg = "0"
                     End If
                     If fps_list.Cells(cnt, 13).Value <> Nothing Then
-                        cls_cust.CBun = BlankCheckValue(fps_list.Cells(cnt, 13).Value, 0)
+                        cls_cust.CBun = BlankCheckValue(fps_list.Cells(cnt, 13).Value, TypeS.Str)
                     Else
                         cls_cust.CBun = Nothing
                     End If
 
-                    cls_cust.Cmemo = BlankCheckValue(fps_list.Cells(cnt, 14).Value, 0)
+                    cls_cust.Cmemo = BlankCheckValue(fps_list.Cells(cnt, 14).Value, TypeS.Str)
                     If fps_list.Cells(cnt, 15).Value <> Nothing Then
-                        cls_cust.Cpriority = BlankCheckValue(fps_list.Cells(cnt, 15).Value, 0)
+                        cls_cust.Cpriority = BlankCheckValue(fps_list.Cells(cnt, 15).Value, TypeS.Str)
                     Else
                         cls_cust.Cpriority = Nothing
                     End If
 
-                    cls_cust.Cpriority_comment = BlankCheckValue(fps_list.Cells(cnt, 16).Value, 0)
+                    cls_cust.Cpriority_comment = BlankCheckValue(fps_list.Cells(cnt, 16).Value, TypeS.Str)
 
                     If cls_cust.UpdateCustomer(custid, ClsGloval.gs_company, Cn, Tran) = False Then
                         Me.Cursor = Cursors.Default
@@ -1270,8 +1270,8 @@ Public Class Frm_search_cust
         Dim nums = 0
         If ds.Tables(0).Rows.Count > 0 Then
             For Each dr As DataRow In ds.Tables(0).Rows
-                ListBunCd.Add(BlankCheckValue(dr("cust_bunrui"), 0))
-                Me.cbo_con.Items.Add(BlankCheckValue(dr("cust_bunrui"), 0))
+                ListBunCd.Add(BlankCheckValue(dr("cust_bunrui"), TypeS.Str))
+                Me.cbo_con.Items.Add(BlankCheckValue(dr("cust_bunrui"), TypeS.Str))
             Next
         End If
         Me.cbo_con.SelectedIndex = 0
@@ -1305,9 +1305,9 @@ Public Class Frm_search_cust
         If ds.Tables(0).Rows.Count > 0 Then
             For Each dr As DataRow In ds.Tables(0).Rows
 
-                ListPriority.Add(BlankCheckValue(dr("priority_cd"), 0))
-                ListPriority_Name.Add(BlankCheckValue(dr("priority_name"), 0))
-                ListPriority_Color.Add(BlankCheckValue(dr("colorcd"), 0))
+                ListPriority.Add(BlankCheckValue(dr("priority_cd"), TypeS.Str))
+                ListPriority_Name.Add(BlankCheckValue(dr("priority_name"), TypeS.Str))
+                ListPriority_Color.Add(BlankCheckValue(dr("colorcd"), TypeS.Str))
 
             Next
         End If
@@ -1342,7 +1342,7 @@ Public Class Frm_search_cust
             If e.Index > -1 Then
                 ' Item indexes line up with ListPriority_Color. An empty or unparsable color draws
                 ' in the normal text color.
-                If BlankCheckValue(ListPriority_Color.Item(e.Index), 0).ToString = "" Then
+                If BlankCheckValue(ListPriority_Color.Item(e.Index), TypeS.Str).ToString = "" Then
                     b = New SolidBrush(e.ForeColor)
                 Else
 

@@ -808,9 +808,9 @@ Public Class Frm_total
                             AddHandler PrintDocument3.PrintPage, AddressOf clsDenpyu.pd_uriage_PrintPage
 
                             clsDenpyu.total_amount = reg.TOTAL
-                            clsDenpyu.azukari = cmn.cmnModule.BlankCheckValue(reg.AZUKARI, 2)
+                            clsDenpyu.azukari = cmn.cmnModule.BlankCheckValue(reg.AZUKARI, cmn.cmnModule.TypeS.Num)
                             clsDenpyu.dtPrint = dtPrintData
-                            clsDenpyu.oturi = cmn.cmnModule.BlankCheckValue(mintTsuri, 2)
+                            clsDenpyu.oturi = cmn.cmnModule.BlankCheckValue(mintTsuri, cmn.cmnModule.TypeS.Num)
                             clsDenpyu.denno = reg.DENNO
 
                             clsDenpyu.uriage_dt = Date.Today.ToString("yyyy/MM/dd")
@@ -932,9 +932,9 @@ Public Class Frm_total
                             AddHandler PrintDocument3.PrintPage, AddressOf clsDenpyu.pd_uriage_PrintPage
 
                             clsDenpyu.total_amount = reg.TOTAL
-                            clsDenpyu.azukari = cmn.cmnModule.BlankCheckValue(reg.AZUKARI, 2)
+                            clsDenpyu.azukari = cmn.cmnModule.BlankCheckValue(reg.AZUKARI, cmn.cmnModule.TypeS.Num)
                             clsDenpyu.dtPrint = dtPrintData
-                            clsDenpyu.oturi = cmn.cmnModule.BlankCheckValue(mintTsuri, 2)
+                            clsDenpyu.oturi = cmn.cmnModule.BlankCheckValue(mintTsuri, cmn.cmnModule.TypeS.Num)
                             clsDenpyu.denno = reg.DENNO
 
                             clsDenpyu.uriage_dt = Date.Today.ToString("yyyy/MM/dd")

@@ -145,9 +145,9 @@ Public Class t_reg_consult
                     fps_list.Cells(CInt(li_cnt), 11).Value = BlankCheckValue(dre("takuhai_denno"))	'za
                     ' A single record is both first and last, so its totals are written here.
                     If ds_list.Tables(0).Rows.Count = 1 Then
-                        fps_list.Cells(CInt(li_cnt), 8).Value = BlankCheckValue(dre("total_amount"), 2)	'v
-                        fps_list.Cells(CInt(li_cnt), 9).Value = BlankCheckValue(dre("deposit_amount"), 2)	'ô©èA¿
-                        fps_list.Cells(CInt(li_cnt), 10).Value = BlankCheckValue(dre("change_amount"), 2)	'Ê è
+                        fps_list.Cells(CInt(li_cnt), 8).Value = BlankCheckValue(dre("total_amount"), TypeS.Num)	'v
+                        fps_list.Cells(CInt(li_cnt), 9).Value = BlankCheckValue(dre("deposit_amount"), TypeS.Num)	'ô©èA¿
+                        fps_list.Cells(CInt(li_cnt), 10).Value = BlankCheckValue(dre("change_amount"), TypeS.Num)	'Ê è
                     End If
                 ElseIf li_cnt = ds_list.Tables(0).Rows.Count - 1 Then		'ÅèÌs
                     If li_denno_old <> CLng(dre("denno")) Then '[xãÌÞèÀÞ
@@ -158,9 +158,9 @@ Public Class t_reg_consult
                         fps_list.Cells(CInt(li_cnt - 1), 9).Value = l_deposit_amount	'ô©èA¿
                         fps_list.Cells(CInt(li_cnt - 1), 10).Value = l_change_amount	'Ê è
                     End If
-                    fps_list.Cells(CInt(li_cnt), 8).Value = BlankCheckValue(dre("total_amount"), 2)	'v
-                    fps_list.Cells(CInt(li_cnt), 9).Value = BlankCheckValue(dre("deposit_amount"), 2)	'ô©èA¿
-                    fps_list.Cells(CInt(li_cnt), 10).Value = BlankCheckValue(dre("change_amount"), 2)	'Ê è
+                    fps_list.Cells(CInt(li_cnt), 8).Value = BlankCheckValue(dre("total_amount"), TypeS.Num)	'v
+                    fps_list.Cells(CInt(li_cnt), 9).Value = BlankCheckValue(dre("deposit_amount"), TypeS.Num)	'ô©èA¿
+                    fps_list.Cells(CInt(li_cnt), 10).Value = BlankCheckValue(dre("change_amount"), TypeS.Num)	'Ê è
                     fps_list.Cells(CInt(li_cnt), 11).Value = BlankCheckValue(dre("takuhai_denno"))	'za
                 Else
                     If li_denno_old <> CLng(dre("denno")) Then '[xãÌÞèÀÞ
@@ -182,9 +182,9 @@ Public Class t_reg_consult
                     fps_list.Cells(CInt(li_cnt), 4).Value = BlankCheckValue(dre("syohin_name"))	'¤i¼
                 End If
 
-                fps_list.Cells(CInt(li_cnt), 5).Value = BlankCheckValue(dre("intax_tanka"), 2)	'Ì
-                fps_list.Cells(CInt(li_cnt), 6).Value = BlankCheckValue(dre("suryo"), 2)	'ÊÔ
-                fps_list.Cells(CInt(li_cnt), 7).Value = BlankCheckValue(dre("intax_amount"), 2)	'àz
+                fps_list.Cells(CInt(li_cnt), 5).Value = BlankCheckValue(dre("intax_tanka"), TypeS.Num)	'Ì
+                fps_list.Cells(CInt(li_cnt), 6).Value = BlankCheckValue(dre("suryo"), TypeS.Num)	'ÊÔ
+                fps_list.Cells(CInt(li_cnt), 7).Value = BlankCheckValue(dre("intax_amount"), TypeS.Num)	'àz
                 '[XÇ
                 If li_denno_old <> CLng(dre("denno")) Then '[xãÌÞèÀÞ
                     If lcol = Color.White Then
@@ -200,9 +200,9 @@ Public Class t_reg_consult
                 '[XÇ
                 li_denno_old = CLng(dre("denno")) '[xãÌÞèÀÞ
                 ' Carried forward so they can be written to this row once the next slip starts.
-                l_total_amount = CLng(BlankCheckValue(dre("total_amount"), 2))	'v
-                l_deposit_amount = CLng(BlankCheckValue(dre("deposit_amount"), 2))	'ô©èA¿
-                l_change_amount = CLng(BlankCheckValue(dre("change_amount"), 2))	'Ê è
+                l_total_amount = CLng(BlankCheckValue(dre("total_amount"), TypeS.Num))	'v
+                l_deposit_amount = CLng(BlankCheckValue(dre("deposit_amount"), TypeS.Num))	'ô©èA¿
+                l_change_amount = CLng(BlankCheckValue(dre("change_amount"), TypeS.Num))	'Ê è
                 li_cnt = li_cnt + 1
             Next
             fp_list.ResumeLayout(True)

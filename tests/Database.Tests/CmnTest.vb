@@ -12,9 +12,9 @@ Public Class CmnTest
             Assert.Equal("", BlankCheckValue(blank))
             Assert.Equal("", BlankCheckValue(blank, TypeS))
             Assert.Equal("", BlankCheckValue(blank, TypeS.Str))
-            Assert.Equal("", BlankCheckValue(blank, 0))
+            Assert.Equal("", BlankCheckValue(blank, TypeS.Str))
             Assert.Equal(0, BlankCheckValue(blank, TypeS.Num))
-            Assert.Equal(0, BlankCheckValue(blank, 2))
+            Assert.Equal(0, BlankCheckValue(blank, TypeS.Num))
             Assert.Equal(0, BlankCheckValue(blank, 3))
         Next
         Assert.Equal("abc", BlankCheckValue("abc", TypeS.Num))
