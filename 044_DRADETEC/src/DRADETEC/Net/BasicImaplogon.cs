@@ -75,11 +75,11 @@ public class BasicImapLogon : IImapLogon {
                     this.state = 1;
                     return true;
 
-                // An OK after LOGIN completes the logon.
+                // A tagged OK after LOGIN completes the logon.
                 case 1:
                     Send = null;
                     this.state = 2;
-                    this.loggedOn = true;
+                    this.loggedOn = AuthPlainImapLogon.IsTaggedOk(Receive);
                     return false;
 
                 default:
