@@ -1244,7 +1244,7 @@ Public Class Cls_customer
         sql += " Where Customer_id = ? and  company_cd= ? "
 
 
-        Dim buf(18) As String, val(18) As String
+        Dim buf(15) As String, val(15) As String
 
         buf(0) = "Customer_name"
         val(0) = Cname_
@@ -1272,15 +1272,15 @@ Public Class Cls_customer
         val(10) = DateTime.Today.ToString("yyyy/MM/dd HH:mm:ss")
         buf(11) = "Customer_name2"
         val(11) = Cname2_
-        buf(15) = "cust_memo"
-        val(15) = Cmemo_
-        buf(16) = "Customer_tel2"
-        val(16) = Ctel2_
+        buf(12) = "cust_memo"
+        val(12) = Cmemo_
+        buf(13) = "Customer_tel2"
+        val(13) = Ctel2_
 
-        buf(17) = "Customer_id"
-        val(17) = id.ToString()
-        buf(18) = "company_cd"
-        val(18) = compcd
+        buf(14) = "Customer_id"
+        val(14) = id.ToString()
+        buf(15) = "company_cd"
+        val(15) = compcd
 
         If ParmExecute(sql, buf, val, True) = False Then
             Return False
