@@ -348,7 +348,7 @@ Public Class Cls_syohin
         strSelect &= "m_ken_soryo.soryo_group = '" & Replace(group, "'", "''") & "' and "
         ' Only weight bands at or above the parcel weight qualify. For example, a weight of 2.5
         ' can match a band with juryo 3 but never one with juryo 2.
-        strSelect &= "m_ken_soryo.juryo >= " & juryo.ToString() & " "
+        strSelect &= "m_ken_soryo.juryo >= " & juryo.ToString() & " order by m_ken_soryo.juryo "
 
         If MySqlSelect(strSelect, ds, True) = False Then
             Return False
@@ -402,7 +402,7 @@ Public Class Cls_syohin
         strSelect &= "m_ken_soryo.company_cd = '" & Replace(compcd, "'", "''") & "' and "
         strSelect &= "m_ken_soryo.dentype = '" & Replace(dentype, "'", "''") & "' and "
         strSelect &= "m_ken_soryo.soryo_group = '" & Replace(group, "'", "''") & "' and "
-        strSelect &= "m_ken_soryo.juryo >= " & juryo.ToString() & " "
+        strSelect &= "m_ken_soryo.juryo >= " & juryo.ToString() & " order by m_ken_soryo.juryo "
 
         If con Is Nothing Then
             If MySqlSelect(strSelect, ds, True) = False Then
@@ -419,17 +419,22 @@ Public Class Cls_syohin
                 For Each dr As DataRow In ds.Tables(0).Rows
 
 
-                    ' A null nissu, soryo or morning_nissu leaves the previous value in place,
-                    ' unlike coolsoryo, which is reset to 0. Reuse of one instance can therefore
-                    ' carry over days or fees from an earlier search.
+                    ' A null nissu, soryo or morning_nissu is reset to 0, like coolsoryo, so reuse
+                    ' of one instance carries no days or fees over from an earlier search.
                     If dr.Item("nissu").ToString <> Nothing Then
                         SyoyoNissu_ = CInt(dr.Item("nissu"))
+                    Else
+                        SyoyoNissu_ = 0
                     End If
                     If dr.Item("soryo").ToString <> Nothing Then
                         Soryo_ = CLng(dr.Item("soryo"))
+                    Else
+                        Soryo_ = 0
                     End If
                     If dr.Item("morning_nissu").ToString <> Nothing Then
                         GozenNissu_ = CInt(dr.Item("morning_nissu"))
+                    Else
+                        GozenNissu_ = 0
                     End If
                     If dr.Item("coolsoryo").ToString <> Nothing Then
                         CoolSoryo_ = CLng(dr.Item("coolsoryo"))
