@@ -2017,10 +2017,10 @@ Public Class Cls_Tyumon
             End If
         Catch ex As Exception
         End Try
-        Dim ayotei_dt As Date
+        Dim ayotei_dt As String
         Try
-            ' An unparseable or empty request date leaves ayotei_dt at the default Date, and that
-            ' value is returned as text rather than an empty string.
+            ' An unparseable or empty request date leaves ayotei_dt as Nothing, so no expected
+            ' date is returned.
             ayotei_dt = Convert.ToDateTime(abuydetail.haitatsu_kibo_dt).AddDays(acha_nissu).ToString("yyyy/MM/dd")
         Catch ex As Exception
             ayotei_dt = Nothing
