@@ -723,7 +723,7 @@ Public Class Cls_Season : Implements IDisposable
             sql &= "WHERE w_tyumon.sysuser = SYSTEM_USER and " & vbNewLine
             sql &= "w_tyumon.company_cd = '" & Replace(comcd, "'", "''") & "' and " & vbNewLine
             sql &= " not exists (SELECT company_cd, sysuser, irai_cd FROM w_kobetu_rireki m" & vbNewLine
-            sql &= " where company_cd = m.company_cd and sysuser = m.sysuser and customer_id = m.customer_id )" & vbNewLine
+            sql &= " where w_tyumon.company_cd = m.company_cd and w_tyumon.sysuser = m.sysuser and w_tyumon.irai_cd = m.customer_id )" & vbNewLine
             ' GROUP BY collapses repeated orders for the same customer in w_tyumon into a
             ' single work-history row.
             sql &= "GROUP BY company_cd, sysuser, irai_cd"

@@ -461,6 +461,16 @@ Public Class SeasonJobsTest
     End Sub
 
     <Fact>
+    Public Sub AnotherCompanysWorkRowLeavesTheSinglePrintHistoryWhole()
+        Db.Exec("INSERT INTO w_kobetu_rireki (company_cd, sysuser, Customer_id) VALUES ('S26', SYSTEM_USER, 1)")
+        Db.Exec("INSERT INTO w_tyumon (company_cd, sysuser, irai_cd, row_no) VALUES ('S25', SYSTEM_USER, 7, 1)")
+        Using season As New cls.Cls_Season
+            Assert.True(season.CreateWorkRireki("S25"))
+        End Using
+        Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM w_kobetu_rireki WHERE company_cd = 'S25' AND Customer_id = 7")))
+    End Sub
+
+    <Fact>
     Public Sub DistributionClubMembersAreListedFromTheChosenRoster()
         Company("S24", "998", "SATO", "KATO", "MAEDA")
         For Each table In {"m_hanpu_meibo", "m_hanpukai"}
