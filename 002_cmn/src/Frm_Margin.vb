@@ -15,6 +15,7 @@ Public Class Frm_Margin
         '----画面表示位置の設定
         Dim dblWidth As Integer
         Dim dblHeight As Integer
+        Dim blnBarcode As Boolean = bln_barcode_
         ' Only when opened from LabelPrint is the form placed by hand, centred in the working area
         ' at 397×487. For 1920×1040: left CInt(761.5) = 762, top CInt(276.5) = 276, as CInt rounds
         ' halves to even.
@@ -31,6 +32,7 @@ Public Class Frm_Margin
             Case "ゆうﾒｰﾙﾗﾍﾞﾙ-料金印字なし(2列×5段)", "ゆうﾒｰﾙﾗﾍﾞﾙ-料金別納印字あり(2列×5段)", "ゆうﾒｰﾙﾗﾍﾞﾙ-料金後納印字あり(2列×5段)"
                 chk_barcode.Checked = False
                 chk_barcode.Enabled = False
+                blnBarcode = False
         End Select
         Me.ResumeLayout()
         ' A start number of 0 is treated as unset and shown as the first label.
@@ -40,7 +42,7 @@ Public Class Frm_Margin
         txt_no.Text = CStr(startno)
         txt_left.Text = CStr(left_margin)
         txt_top.Text = CStr(top_margin)
-        chk_barcode.Checked = bln_barcode_
+        chk_barcode.Checked = blnBarcode
 
         txt_no.Select()
     End Sub
@@ -50,9 +52,20 @@ Public Class Frm_Margin
     Private Sub ue_ok()
 
         ' Empty fields fall back to label 1 and margins of 0.
-        If txt_no.Text <> "" Then startno = CInt(txt_no.Text) Else startno = 1
-        If txt_left.Text <> "" Then left_margin = CDec(txt_left.Text) Else left_margin = 0
-        If txt_top.Text <> "" Then top_margin = CDec(txt_top.Text) Else top_margin = 0
+        Dim intNo As Integer
+        Dim decLeft As Decimal
+        Dim decTop As Decimal
+        Try
+            If txt_no.Text <> "" Then intNo = CInt(txt_no.Text) Else intNo = 1
+            If txt_left.Text <> "" Then decLeft = CDec(txt_left.Text) Else decLeft = 0
+            If txt_top.Text <> "" Then decTop = CDec(txt_top.Text) Else decTop = 0
+        Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
+            System.Windows.Forms.MessageBox.Show("数値を入力してください。")
+            Return
+        End Try
+        startno = intNo
+        left_margin = decLeft
+        top_margin = decTop
         bln_barcode = chk_barcode.Checked
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
