@@ -40,6 +40,7 @@ Public Class Frm_printerSet
 
         ' Cleared first so the previous printer's papers never remain.
         cmb_paper.Items.Clear()
+        Me.lbl_paperno.Text = ""
 
         Dim info As PRINTER_INFO_2 = GetPrinterInfo(Me.cmb_printer.Text)
         Dim portName As String = info.pPortName
