@@ -38,7 +38,9 @@ Public Class FrmExcelPreview
         is_filename = My.Application.Info.DirectoryPath + "\送り状フリーレイアウト.xls"
         Call ue_preview()
         If CBool(DirectPrintFlg) = True Then
-            Call ue_print()
+            If ViewerControl1.PageCount > 0 Then
+                Call ue_print()
+            End If
             Me.Close()
         End If
 
