@@ -534,8 +534,8 @@ Public Class Cls_image
         Try
             Dim _cn As New OleDb.OleDbConnection
 
-            If My.Computer.FileSystem.FileExists(strTempFileName) Then
-                My.Computer.FileSystem.DeleteFile(strTempFileName)
+            If My.Computer.FileSystem.FileExists(Application.Info.DirectoryPath & "\" & strTempFileName) Then
+                My.Computer.FileSystem.DeleteFile(Application.Info.DirectoryPath & "\" & strTempFileName)
             End If
 
             If My.Computer.FileSystem.FileExists(Application.Info.DirectoryPath & "\portal.ini") Then
@@ -556,9 +556,9 @@ Public Class Cls_image
                 sqlText &= " ,[Kiji] "
                 sqlText &= " ,[Kiji_Memo] "
                 sqlText &= " FROM Nisshi  "
-                ' The date goes in as a #-delimited literal instead of a parameter. The same
-                ' culture rule for "/" in the format string applies here.
-                sqlText &= " Where Mydate = #" & IdPrimaryKey.ToString("yyyy/MM/dd") & "# "
+                ' The date goes in as a #-delimited literal instead of a parameter. It is
+                ' formatted with the invariant culture, so "/" stays a slash.
+                sqlText &= " Where Mydate = #" & IdPrimaryKey.ToString("yyyy/MM/dd", System.Globalization.CultureInfo.InvariantCulture) & "# "
                 cmd.CommandText = sqlText
 
                 Dim dr As System.Data.OleDb.OleDbDataReader = cmd.ExecuteReader()
@@ -597,6 +597,7 @@ Public Class Cls_image
                 End Try
             Finally
                 cmd.Dispose()
+                _cn.Dispose()
             End Try
 
         Catch ex As Exception
@@ -993,8 +994,7 @@ Public Class Cls_image
         End Try
     End Sub
     ''' <summary>
-    ''' Rows are matched by date and post_type only. company_cd is written with the current company
-    ''' rather than used as a filter.
+    ''' Rows are matched by date, post_type and the current company_cd.
     ''' </summary>
     Public Sub pbUpdateTakuhai(ByVal filenames As String, ByVal val() As String, Optional ByVal post_type As String = "0")
         Dim _cn As New OleDb.OleDbConnection
@@ -1031,9 +1031,9 @@ Public Class Cls_image
                 _sql = _sql & " ,[company_cd] = ?"
                 _sql = _sql & " ,[Kiji_Memo_rtf] = ?"
                 _sql = _sql & " ,[Kiji_Memo_html] = ?"
-                ' The WHERE placeholders come last, so @Mydate and @post_type are added after all
-                ' SET values.
-                _sql = _sql & " Where Mydate = ? and post_type = ? "
+                ' The WHERE placeholders come last, so @Mydate, @post_type and @company_cd are added
+                ' after all SET values.
+                _sql = _sql & " Where Mydate = ? and post_type = ? and company_cd = ? "
 
                 _cmd = New OleDb.OleDbCommand(_sql, _cn)
                 _cmd.Parameters.Clear()
@@ -1061,6 +1061,8 @@ Public Class Cls_image
                 _para.Value = val(0)
                 _para = _cmd.Parameters.Add("@post_type", OleDb.OleDbType.VarWChar)
                 _para.Value = post_type
+                _para = _cmd.Parameters.Add("@company_cd", OleDb.OleDbType.VarWChar)
+                _para.Value = gs_company
                 _cmd.ExecuteNonQuery()
 
                 '画像を削除
@@ -1078,7 +1080,7 @@ Public Class Cls_image
                 _sql = _sql & " ,[company_cd] = ?"
                 _sql = _sql & " ,[Kiji_Memo_rtf] = ?"
                 _sql = _sql & " ,[Kiji_Memo_html] = ?"
-                _sql = _sql & " Where Mydate = ? and post_type = ? "
+                _sql = _sql & " Where Mydate = ? and post_type = ? and company_cd = ? "
 
                 _cmd = New OleDb.OleDbCommand(_sql, _cn)
                 _cmd.Parameters.Clear()
@@ -1102,6 +1104,8 @@ Public Class Cls_image
                 _para.Value = val(0)
                 _para = _cmd.Parameters.Add("@post_type", OleDb.OleDbType.VarWChar)
                 _para.Value = post_type
+                _para = _cmd.Parameters.Add("@company_cd", OleDb.OleDbType.VarWChar)
+                _para.Value = gs_company
                 _cmd.ExecuteNonQuery()
             End If
             _cn.Close()
@@ -1169,7 +1173,7 @@ Public Class Cls_image
 
             _sql = ""
             _sql = _sql & " Delete From [Nisshi]"
-            _sql = _sql & " Where Mydate = ? and post_type = ? "
+            _sql = _sql & " Where Mydate = ? and post_type = ? and company_cd = ? "
 
             _cmd = New OleDb.OleDbCommand(_sql, _cn)
             _cmd.Parameters.Clear()
@@ -1178,8 +1182,9 @@ Public Class Cls_image
             _para = _cmd.Parameters.Add("@Mydate", OleDb.OleDbType.DBDate)
             _para.Value = Mydate
             _cmd.Parameters.Add("@post_type", OleDb.OleDbType.VarWChar).Value = post_type
-            ' Deletes every row with that date and post_type. GetPostId reported only the last of
-            ' them, so the web posts of any others are not removed.
+            _cmd.Parameters.Add("@company_cd", OleDb.OleDbType.VarWChar).Value = gs_company
+            ' Deletes every row of the current company with that date and post_type. GetPostId
+            ' has already removed the web posts of all but the last of them.
             _cmd.ExecuteNonQuery()
             _cn.Close()
             _para = Nothing
@@ -1221,8 +1226,8 @@ Public Class Cls_image
         Try
             Dim _cn As New OleDb.OleDbConnection
 
-            If My.Computer.FileSystem.FileExists(strTempFileName) Then
-                My.Computer.FileSystem.DeleteFile(strTempFileName)
+            If My.Computer.FileSystem.FileExists(Application.Info.DirectoryPath & "\" & strTempFileName) Then
+                My.Computer.FileSystem.DeleteFile(Application.Info.DirectoryPath & "\" & strTempFileName)
             End If
 
             If My.Computer.FileSystem.FileExists(Application.Info.DirectoryPath & "\portal.ini") Then
@@ -1250,13 +1255,14 @@ Public Class Cls_image
                 sqlText &= " ,[Kiji_Memo_html] "
                 sqlText &= " ,[id] "
                 sqlText &= " FROM Nisshi  "
-                ' The date is embedded as a 'yyyy/MM/dd' string instead of being bound. The "/" in
-                ' a .NET format string is replaced by the current culture's date separator, so
-                ' this literal depends on the machine's regional settings.
-                sqlText &= " Where Mydate = '" & IdPrimaryKey.ToString("yyyy/MM/dd") & "' and "
-                ' Only post_type '0' rows are read, whatever post_type the caller has in mind.
-                sqlText &= " post_type = '0'"
+                ' The date is embedded as a 'yyyy/MM/dd' string instead of being bound. It is
+                ' formatted with the invariant culture, so "/" stays a slash.
+                sqlText &= " Where Mydate = '" & IdPrimaryKey.ToString("yyyy/MM/dd", System.Globalization.CultureInfo.InvariantCulture) & "' and "
+                ' Only post_type '0' rows of the current company are read, whatever post_type the
+                ' caller has in mind.
+                sqlText &= " post_type = '0' and company_cd = ?"
                 cmd.CommandText = sqlText
+                cmd.Parameters.Add("@company_cd", OleDb.OleDbType.VarWChar).Value = gs_company
 
                 Dim dr As System.Data.OleDb.OleDbDataReader = cmd.ExecuteReader()
 
@@ -1305,6 +1311,7 @@ Public Class Cls_image
                 End Try
             Finally
                 cmd.Dispose()
+                _cn.Dispose()
             End Try
 
         Catch ex As Exception
@@ -1334,7 +1341,7 @@ Public Class Cls_image
             _sql = ""
             _sql = _sql & " Update [Nisshi]"
             _sql = _sql & " Set [gazou] = NULL"
-            _sql = _sql & " Where Mydate = ? and post_type = ?"
+            _sql = _sql & " Where Mydate = ? and post_type = ? and company_cd = ?"
 
             _cmd = New OleDb.OleDbCommand(_sql, _cn)
             _cmd.Parameters.Clear()
@@ -1343,6 +1350,7 @@ Public Class Cls_image
             _para = _cmd.Parameters.Add("@Mydate", OleDb.OleDbType.DBDate)
             _para.Value = Mydate
             _cmd.Parameters.Add("@post_type", OleDb.OleDbType.VarWChar).Value = post_type
+            _cmd.Parameters.Add("@company_cd", OleDb.OleDbType.VarWChar).Value = gs_company
             _cmd.ExecuteNonQuery()
 
             _cn.Close()
@@ -1412,22 +1420,34 @@ Public Class Cls_image
     End Function
     Private Function GetPostId(ByVal Mydate As DateTime, ByRef id As Long, ByRef postid As Long) As Boolean
         Dim _ds As New DataSet
-        Dim _sql As String = "Select id, postid From Nisshi where Mydate = '" & Mydate.ToString("yyyy/MM/dd") & "' and post_type = '0'"
+        Dim _sql As String = "Select id, postid From Nisshi where Mydate = '" & Mydate.ToString("yyyy/MM/dd", System.Globalization.CultureInfo.InvariantCulture) & "' and post_type = '0' and company_cd = ?"
         Dim myRow As System.Data.DataRow
         ' gs_inipath is not read here. It must already hold the shared database setting, which
         ' pbDeleteTakuhai loads from portal.ini before calling this.
-        If MySqlSelect(gs_inipath, _sql, _ds) = False Then
-            Return False
-        End If
+        Dim _cn As New OleDb.OleDbConnection
+        MSSSqlConnect(gs_inipath, _cn)
+        Try
+            Dim _da As New OleDb.OleDbDataAdapter(_sql, _cn)
+            _da.SelectCommand.Parameters.Add("@company_cd", OleDb.OleDbType.VarWChar).Value = gs_company
+            _da.Fill(_ds)
+        Finally
+            _cn.Dispose()
+        End Try
 
         ' When no row exists for the date this returns False, and pbDeleteTakuhai then stops
         ' without deleting anything.
         If _ds.Tables(0).Rows.Count <= 0 Then
             Return False
         End If
-        ' Every row for the date is visited and the last one wins. With several post_type '0'
-        ' entries on one day, only the last row's id and postid come back.
+        ' Every row for the date is visited. The web posts of all rows but the last are deleted
+        ' here, and the last row's id and postid come back.
+        postid = 0
         For Each myRow In _ds.Tables(0).Rows
+            If postid <> 0 Then
+                If DelWebData(id, postid) = False Then
+                    Return False
+                End If
+            End If
             id = myRow.Item("id")
             ' A NULL postid reads as DBNull, whose ToString is an empty string, and VB compares ""
             ' as equal to Nothing. So an entry with no web post yields postid 0.
@@ -1576,8 +1596,8 @@ Public Class Cls_image
         Try
             Dim _cn As New OleDb.OleDbConnection
 
-            If My.Computer.FileSystem.FileExists(strTempFileName) Then
-                My.Computer.FileSystem.DeleteFile(strTempFileName)
+            If My.Computer.FileSystem.FileExists(Application.Info.DirectoryPath & "\" & strTempFileName) Then
+                My.Computer.FileSystem.DeleteFile(Application.Info.DirectoryPath & "\" & strTempFileName)
             End If
 
             If My.Computer.FileSystem.FileExists(Application.Info.DirectoryPath & "\portal.ini") Then
@@ -1637,6 +1657,7 @@ Public Class Cls_image
                 End Try
             Finally
                 cmd.Dispose()
+                _cn.Dispose()
             End Try
 
         Catch ex As Exception
@@ -2019,8 +2040,8 @@ Public Class Cls_image
         Dim strTempFileName As String = "temp" & seq
         Try
             Dim _cn As New OleDb.OleDbConnection
-            If My.Computer.FileSystem.FileExists(strTempFileName) Then
-                My.Computer.FileSystem.DeleteFile(strTempFileName)
+            If My.Computer.FileSystem.FileExists(Application.Info.DirectoryPath & "\" & strTempFileName) Then
+                My.Computer.FileSystem.DeleteFile(Application.Info.DirectoryPath & "\" & strTempFileName)
             End If
 
             If My.Computer.FileSystem.FileExists(Application.Info.DirectoryPath & "\portal.ini") Then
@@ -2091,6 +2112,7 @@ Public Class Cls_image
                 End Try
             Finally
                 cmd.Dispose()
+                _cn.Dispose()
             End Try
 
         Catch ex As Exception

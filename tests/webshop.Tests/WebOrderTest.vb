@@ -230,6 +230,24 @@ Partial Public Class WebOrderTest
     End Sub
 
     <Fact>
+    Public Sub ADiaryEntryLeavesAnotherCompanysEntryOfTheSameDayAlone()
+        Plugin.cmnModule.SetIniFile(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "portal.ini"), "portal", "webtakuhai", "1")
+        ElleLix.Cls_SetGsIni.SetGsini()
+        Dim day = New Date(2030, 1, 1).AddDays(New Random().Next(3000))
+        Dim title = "他社" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Db.Exec("INSERT INTO Nisshi (Mydate, Tenki, Kiji, Kiji_Memo, company_cd, post_type) VALUES (@p0, N'雨', @p1, N'本文', '002', '0')", day, title)
+        Dialogs.CollectMessages()
+        Using frm As New ElleLix.frm_nissi_kobetu With {.query_date = day}
+            frm.Show()
+            Assert.Equal("", Find(Of TextBox)(frm, "txt_kiji").Text)
+            Find(Of TextBox)(frm, "txt_kiji").Text = "自社" & title
+            Find(Of Button)(frm, "cb_save").PerformClick()
+        End Using
+        Assert.Equal("002", Db.Scalar("SELECT company_cd FROM Nisshi WHERE Kiji = @p0", title))
+        Assert.Equal("001", Db.Scalar("SELECT company_cd FROM Nisshi WHERE Kiji = @p0", "自社" & title))
+    End Sub
+
+    <Fact>
     Public Sub AShippingTableAProductUsesIsNotDeletedFromTheShop()
         Db.Exec("IF NOT EXISTS (SELECT * FROM web_soryo_h WHERE web_soryo_id = '051') INSERT INTO web_soryo_h (web_soryo_id, web_soryo_name, web_key, public_flg) VALUES ('051', N'北海道別', '8', '1')")
         Db.Exec("INSERT INTO m_syohin (syohin_cd, company_cd, syohin_name, web_soryo_id) VALUES (@p0, '001', N'メロン', '051')", New Random().Next(100000, 999999).ToString)
