@@ -212,6 +212,7 @@ Public Class Cls_upload
 
         '書き込みのためのストリームを取得
         Dim stReq As Stream = req.GetRequestStream()
+        Try
 
         'ここから書き込む
 
@@ -234,6 +235,7 @@ Public Class Cls_upload
             '書き込むファイルデータを開く
             Dim fs As New FileStream( _
         images(CType(i, Integer)), FileMode.Open, FileAccess.Read)
+            Try
 
             '少しずつ書き込んでいく（小分けにしないとメモリを食う）
             Dim readSize As Integer
@@ -247,7 +249,9 @@ Public Class Cls_upload
                 stReq.Write(fileData, 0, readSize)
             End While
 
-            fs.Close()
+            Finally
+                fs.Close()
+            End Try
 
             If filenames.Count - 1 = i Then
             Else
@@ -262,7 +266,9 @@ Public Class Cls_upload
         '終わりのバウンダリ部分を書き込む
         stReq.Write(newData, 0, newData.Length)
 
-        stReq.Close()
+        Finally
+            stReq.Close()
+        End Try
 
         'サーバーからの応答を受信するためのWebResponseを取得
         Dim res As System.Net.HttpWebResponse = _
