@@ -23,6 +23,7 @@ Public Class FileHelper
         Catch ex As Exception
             Throw ex
         Finally
+            If ms IsNot Nothing Then ms.Close()
             ms = Nothing
         End Try
     End Function
@@ -44,7 +45,7 @@ Public Class FileHelper
 
         Try
             Dim dir As String = System.IO.Path.GetDirectoryName(sFileName)
-            If Not System.IO.Directory.Exists(dir) Then
+            If Not String.IsNullOrEmpty(dir) AndAlso Not System.IO.Directory.Exists(dir) Then
                 System.IO.Directory.CreateDirectory(dir)
             End If
             If File.Exists(sFileName) Then
@@ -70,6 +71,7 @@ Public Class FileHelper
             Throw ex
 
         Finally
+            If ms IsNot Nothing Then ms.Close()
             ms = Nothing
 
         End Try
