@@ -105,9 +105,10 @@ Public Class Uc_gazou
 
     '写真のダブルクリックで日誌の個別画面を開く
     Private Sub PictureBox1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.DoubleClick
-        Dim wkf As New frm_nissi_kobetu
-        wkf.query_date = Me.Mydate
-        wkf.ShowDialog()
+        Using wkf As New frm_nissi_kobetu
+            wkf.query_date = Me.Mydate
+            wkf.ShowDialog()
+        End Using
         ' ShowDialog blocks, so the panel reloads only after the entry window closes.
         Retrieve()
     End Sub
