@@ -68,7 +68,7 @@ Public Class frm_entry_post
 
         Try
 
-            gazou.ImageLocation = OpenFileDialog1.FileName
+            gazou.Load(OpenFileDialog1.FileName)
             imageurl = OpenFileDialog1.FileName
 
         Catch ex As Exception
@@ -242,6 +242,7 @@ Public Class frm_entry_post
     Private Sub cb_new_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_new.Click
         ' With no local ID, the next save inserts a new post.
         il_id = Nothing
+        il_postid = Nothing
         initial()
 
     End Sub
@@ -274,6 +275,7 @@ Public Class frm_entry_post
 
 
         gazou.Image = gazou.InitialImage
+        imageurl = ""
         dtp_mydate.Value = Date.Today
         cmb_tenki.Text = ""
 
@@ -290,19 +292,19 @@ Public Class frm_entry_post
         Dim img As Image = gazou.Image
         ' RotateFlip changes the bitmap in place. Assigning it back redraws the box, and the
         ' turned image is what save writes.
-        img.RotateFlip(System.Drawing.RotateFlipType.Rotate90FlipX)
+        img.RotateFlip(System.Drawing.RotateFlipType.Rotate90FlipNone)
         gazou.Image = img
     End Sub
     Private Sub cms_180_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_180.Click
 
 
         Dim img As Image = gazou.Image
-        img.RotateFlip(System.Drawing.RotateFlipType.Rotate180FlipX)
+        img.RotateFlip(System.Drawing.RotateFlipType.Rotate180FlipNone)
         gazou.Image = img
     End Sub
     Private Sub cms_270_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_270.Click
         Dim img As Image = gazou.Image
-        img.RotateFlip(System.Drawing.RotateFlipType.Rotate270FlipX)
+        img.RotateFlip(System.Drawing.RotateFlipType.Rotate270FlipNone)
         gazou.Image = img
     End Sub
 
