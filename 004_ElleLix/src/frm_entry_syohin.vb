@@ -30,8 +30,8 @@ Public Class frm_entry_syohin
         End Try
 
         Try
-            gazou.ImageLocation = (OpenFileDialog1.FileName)
-            ' imageurl is set only if assigning ImageLocation did not throw.
+            gazou.Load(OpenFileDialog1.FileName)
+            ' imageurl is set only if loading the image did not throw.
             imageurl = OpenFileDialog1.FileName
         Catch ex As Exception
             MessageBox.Show("画像ファイルではありません")
