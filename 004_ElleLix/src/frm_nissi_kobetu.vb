@@ -25,8 +25,8 @@ Public Class frm_nissi_kobetu
             Exit Sub
         End Try
         Try
-            ' The chosen file is not checked here; it is only shown, and stored on the next save.
-            gazou.ImageLocation = OpenFileDialog1.FileName
+            ' Load reads the chosen file at once, so a file that is no image is refused here.
+            gazou.Load(OpenFileDialog1.FileName)
             imageurl = OpenFileDialog1.FileName
         Catch ex As Exception
             MessageBox.Show("画像ファイルではありません")
@@ -190,7 +190,7 @@ Public Class frm_nissi_kobetu
     Private Sub cms_90_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_90.Click
         Dim bIMG As Image = gazou.Image
 
-        bIMG.RotateFlip(RotateFlipType.Rotate90FlipX)
+        bIMG.RotateFlip(RotateFlipType.Rotate90FlipNone)
         gazou.Image = bIMG
 
     End Sub
@@ -198,14 +198,14 @@ Public Class frm_nissi_kobetu
     Private Sub cms_180_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_180.Click
         Dim bIMG As Image = gazou.Image
 
-        bIMG.RotateFlip(RotateFlipType.Rotate180FlipX)
+        bIMG.RotateFlip(RotateFlipType.Rotate180FlipNone)
         gazou.Image = bIMG
     End Sub
 
     Private Sub cms_270_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_270.Click
         Dim bIMG As Image = gazou.Image
 
-        bIMG.RotateFlip(RotateFlipType.Rotate270FlipX)
+        bIMG.RotateFlip(RotateFlipType.Rotate270FlipNone)
         gazou.Image = bIMG
     End Sub
 

@@ -230,6 +230,27 @@ Partial Public Class WebOrderTest
     End Sub
 
     <Fact>
+    Public Sub ADiaryPictureTurnedAQuarterIsNotMirrored()
+        Plugin.cmnModule.SetIniFile(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "portal.ini"), "portal", "webtakuhai", "1")
+        ElleLix.Cls_SetGsIni.SetGsini()
+        Dim picture = IO.Path.Combine(IO.Path.GetTempPath(), "turn" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".png")
+        Using bmp As New Bitmap(40, 30)
+            bmp.SetPixel(0, 0, Color.Red)
+            bmp.Save(picture, Imaging.ImageFormat.Png)
+        End Using
+        Dialogs.CollectMessages()
+        Using frm As New ElleLix.frm_nissi_kobetu With {.query_date = New Date(2030, 1, 1).AddDays(New Random().Next(3000))}
+            frm.Show()
+            Dialogs.AnswerFileDialog(picture)
+            Find(Of Button)(frm, "cb_ref").PerformClick()
+            DirectCast(frm.GetType().GetProperty("cms_90", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frm), ToolStripMenuItem).PerformClick()
+            Dim shown = DirectCast(Find(Of PictureBox)(frm, "gazou").Image, Bitmap)
+            ' Turned clockwise, the top left corner goes to the top right.
+            Assert.Equal(Color.Red.ToArgb(), shown.GetPixel(shown.Width - 1, 0).ToArgb())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ADiaryEntryLeavesAnotherCompanysEntryOfTheSameDayAlone()
         Plugin.cmnModule.SetIniFile(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "portal.ini"), "portal", "webtakuhai", "1")
         ElleLix.Cls_SetGsIni.SetGsini()
