@@ -298,12 +298,14 @@ Partial Public Class uc_company
 
         '画像をアップロード後に削除
         If CreateImages() = False Then
+            Me.Cursor = Cursors.Default
             Return False
         End If
 
         '第1段階アップロード
         If Cls_upload.WebUpload(Cls_upload.SignOn("Company", CreateXmlUpd, "updCompany", ""), "company", ht_postid, "") = False Then
             MessageBox.Show("アップロードに失敗しました。")
+            Me.Cursor = Cursors.Default
             Return False
         Else
             '第２段階アップロード（のれん）
@@ -313,6 +315,7 @@ Partial Public Class uc_company
 
             '更新処理
             If DBUpdate() = False Then
+                Me.Cursor = Cursors.Default
                 Return False
             End If
 
