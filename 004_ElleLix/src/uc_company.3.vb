@@ -686,11 +686,13 @@ Partial Public Class uc_company
 
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
+                If client IsNot Nothing Then client.Dispose()
                 Return False
             End Try
 
         Next
 
+        If client IsNot Nothing Then client.Dispose()
         Return True
     End Function
     ''' <summary>
