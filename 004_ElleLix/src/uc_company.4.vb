@@ -270,109 +270,124 @@ Partial Public Class uc_company
 #Region "農園画像"
     ''' <summary>
     ''' RotateFlip changes the bitmap in place, and assigning it back to Image makes the box
-    ''' repaint. Rotate90FlipX turns the picture 90 degrees clockwise and then mirrors it left to
-    ''' right, so the result is not a plain rotation.
+    ''' repaint. Rotate90FlipNone turns the picture 90 degrees clockwise without mirroring it,
+    ''' so the result is a plain rotation.
     ''' </summary>
     Private Sub cms_noen_90_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_noen_90.Click
         Dim bmp As System.Drawing.Image = pbx_noenfile.Image
-        bmp.RotateFlip(RotateFlipType.Rotate90FlipX)
+        If bmp Is Nothing Then Exit Sub
+        bmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
         pbx_noenfile.Image = bmp
     End Sub
 
     ''' <summary>
-    ''' A 180 degree turn followed by a left-right mirror gives the same result as flipping the
-    ''' picture upside down (RotateNoneFlipY).
+    ''' Rotate180FlipNone turns the picture 180 degrees without mirroring it.
     ''' </summary>
     Private Sub cms_noen_180_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_noen_180.Click
         Dim bmp As System.Drawing.Image = pbx_noenfile.Image
-        bmp.RotateFlip(RotateFlipType.Rotate180FlipX)
+        If bmp Is Nothing Then Exit Sub
+        bmp.RotateFlip(RotateFlipType.Rotate180FlipNone)
         pbx_noenfile.Image = bmp
     End Sub
 
     ''' <summary>
-    ''' Rotate270FlipX turns the picture 270 degrees clockwise and then mirrors it left to right.
+    ''' Rotate270FlipNone turns the picture 270 degrees clockwise without mirroring it.
     ''' </summary>
     Private Sub cms_noen_270_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_noen_270.Click
         Dim bmp As System.Drawing.Image = pbx_noenfile.Image
-        bmp.RotateFlip(RotateFlipType.Rotate270FlipX)
+        If bmp Is Nothing Then Exit Sub
+        bmp.RotateFlip(RotateFlipType.Rotate270FlipNone)
         pbx_noenfile.Image = bmp
     End Sub
 #End Region
 
 #Region "トップページ画像１～４"
     ''' <summary>
-    ''' The top page handlers below repeat the farm picture's rotate-and-mirror steps, each on its
-    ''' own box only.
+    ''' The top page handlers below each work on their own box only.
     ''' </summary>
     Private Sub cms_comp1_90_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_comp1_90.Click
         Dim bmp As System.Drawing.Image = pbx_compfile1.Image
-        bmp.RotateFlip(RotateFlipType.Rotate90FlipX)
+        If bmp Is Nothing Then
+            Exit Sub
+        End If
+        bmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
         pbx_compfile1.Image = bmp
     End Sub
 
     Private Sub cms_comp1_180_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_comp1_180.Click
         Dim bmp As System.Drawing.Image = pbx_compfile1.Image
-        bmp.RotateFlip(RotateFlipType.Rotate180FlipX)
+        If bmp Is Nothing Then Exit Sub
+        bmp.RotateFlip(RotateFlipType.Rotate180FlipNone)
         pbx_compfile1.Image = bmp
     End Sub
 
     Private Sub cms_comp1_270_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_comp1_270.Click
         Dim bmp As System.Drawing.Image = pbx_compfile1.Image
-        bmp.RotateFlip(RotateFlipType.Rotate270FlipX)
+        If bmp Is Nothing Then Exit Sub
+        bmp.RotateFlip(RotateFlipType.Rotate270FlipNone)
         pbx_compfile1.Image = bmp
     End Sub
 
     Private Sub cms_comp2_90_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_comp2_90.Click
         Dim bmp As System.Drawing.Image = pbx_compfile2.Image
-        bmp.RotateFlip(RotateFlipType.Rotate90FlipX)
+        If bmp Is Nothing Then Exit Sub
+        bmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
         pbx_compfile2.Image = bmp
     End Sub
 
     Private Sub cms_comp2_180_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_comp2_180.Click
         Dim bmp As System.Drawing.Image = pbx_compfile2.Image
-        bmp.RotateFlip(RotateFlipType.Rotate180FlipX)
+        If bmp Is Nothing Then Exit Sub
+        bmp.RotateFlip(RotateFlipType.Rotate180FlipNone)
         pbx_compfile2.Image = bmp
     End Sub
 
     Private Sub cms_comp2_270_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_comp2_270.Click
         Dim bmp As System.Drawing.Image = pbx_compfile2.Image
-        bmp.RotateFlip(RotateFlipType.Rotate270FlipX)
+        If bmp Is Nothing Then Exit Sub
+        bmp.RotateFlip(RotateFlipType.Rotate270FlipNone)
         pbx_compfile2.Image = bmp
     End Sub
 
     Private Sub cms_comp3_90_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_comp3_90.Click
         Dim bmp As System.Drawing.Image = pbx_compfile3.Image
-        bmp.RotateFlip(RotateFlipType.Rotate90FlipX)
+        If bmp Is Nothing Then Exit Sub
+        bmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
         pbx_compfile3.Image = bmp
     End Sub
 
     Private Sub cms_comp3_180_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_comp3_180.Click
         Dim bmp As System.Drawing.Image = pbx_compfile3.Image
-        bmp.RotateFlip(RotateFlipType.Rotate180FlipX)
+        If bmp Is Nothing Then Exit Sub
+        bmp.RotateFlip(RotateFlipType.Rotate180FlipNone)
         pbx_compfile3.Image = bmp
     End Sub
 
     Private Sub cms_comp3_270_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_comp3_270.Click
         Dim bmp As System.Drawing.Image = pbx_compfile3.Image
-        bmp.RotateFlip(RotateFlipType.Rotate270FlipX)
+        If bmp Is Nothing Then Exit Sub
+        bmp.RotateFlip(RotateFlipType.Rotate270FlipNone)
         pbx_compfile3.Image = bmp
     End Sub
 
     Private Sub cms_comp4_90_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_comp4_90.Click
         Dim bmp As System.Drawing.Image = pbx_compfile4.Image
-        bmp.RotateFlip(RotateFlipType.Rotate90FlipX)
+        If bmp Is Nothing Then Exit Sub
+        bmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
         pbx_compfile4.Image = bmp
     End Sub
 
     Private Sub cms_comp4_180_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_comp4_180.Click
         Dim bmp As System.Drawing.Image = pbx_compfile4.Image
-        bmp.RotateFlip(RotateFlipType.Rotate180FlipX)
+        If bmp Is Nothing Then Exit Sub
+        bmp.RotateFlip(RotateFlipType.Rotate180FlipNone)
         pbx_compfile4.Image = bmp
     End Sub
 
     Private Sub cms_comp4_270_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cms_comp4_270.Click
         Dim bmp As System.Drawing.Image = pbx_compfile4.Image
-        bmp.RotateFlip(RotateFlipType.Rotate270FlipX)
+        If bmp Is Nothing Then Exit Sub
+        bmp.RotateFlip(RotateFlipType.Rotate270FlipNone)
         pbx_compfile4.Image = bmp
     End Sub
 #End Region
