@@ -218,8 +218,8 @@ Partial Class uc_hatuiku_hikaku
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 33.33333!))
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 33.33333!))
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 33.33333!))
-        Me.TableLayoutPanel2.Controls.Add(Me.Uc_now_2, 0, 0)
-        Me.TableLayoutPanel2.Controls.Add(Me.Uc_now_3, 1, 0)
+        Me.TableLayoutPanel2.Controls.Add(Me.Uc_now_2, 1, 0)
+        Me.TableLayoutPanel2.Controls.Add(Me.Uc_now_3, 2, 0)
         Me.TableLayoutPanel2.Controls.Add(Me.Uc_now_1, 0, 0)
         Me.TableLayoutPanel2.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel2.Location = New System.Drawing.Point(0, 22)
