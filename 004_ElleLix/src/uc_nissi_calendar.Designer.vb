@@ -37,7 +37,7 @@ Partial Class uc_nissi_calendar
         Me.MonthCalendar1.Header.YearSelectors = True
         Me.MonthCalendar1.ImageList = Nothing
         Me.MonthCalendar1.Location = New System.Drawing.Point(0, 0)
-        Me.MonthCalendar1.MaxDate = New Date(2020, 11, 29, 20, 59, 0, 25)
+        Me.MonthCalendar1.MaxDate = Date.MaxValue
         Me.MonthCalendar1.MinDate = New Date(2000, 11, 29, 20, 59, 0, 25)
         Me.MonthCalendar1.Month.BackgroundImage = Nothing
         Me.MonthCalendar1.Month.BorderStyles.Normal = System.Windows.Forms.ButtonBorderStyle.Solid
