@@ -87,7 +87,8 @@ Public Class uc_nissi_calendar
                 Next
                 MonthCalendar1.Invalidate()
             Catch ex As Exception
-
+                ' A failed search has shown its own message and returns no table.
+                If ds.Tables.Count > 0 Then MessageBox.Show(ex.Message, GetName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Catch ex As Exception
 
