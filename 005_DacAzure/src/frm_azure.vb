@@ -2,7 +2,7 @@ Imports cmn.cmnModule
 Imports System.Data.SqlClient
 Public Class frm_azure
     ''' <summary>
-    ''' Database size in MB, set by ue_getPlan. It stays 0 until a size read succeeds.
+    ''' Database size in MB, set by ue_getPlan. It stays Decimal.MaxValue from the start of each read until that read succeeds.
     ''' </summary>
     Dim idc_dbsize As Decimal = 0
 
@@ -52,8 +52,8 @@ Public Class frm_azure
 
         'command
         Using connection As New SqlClient.SqlConnection(connectionString)
-            connection.Open()
             Try
+                connection.Open()
                 Using command As New SqlCommand()
                     command.CommandText = sql
                     command.Connection = connection
@@ -83,6 +83,7 @@ Public Class frm_azure
         builder.InitialCatalog = "TAKUHAI2008"
         Dim connectionString = builder.ToString()
 
+        idc_dbsize = Decimal.MaxValue
         Try
 
 
@@ -173,7 +174,10 @@ Public Class frm_azure
         Dim login As New login
         login.ShowDialog()
 
-        If login.ib_rt = False Then Exit Sub
+        If login.ib_rt = False Then
+            Me.Close()
+            Exit Sub
+        End If
         '初期化
         ue_getPlan()
         ' Raises SelectedIndexChanged, which builds the service list. This runs only after a
