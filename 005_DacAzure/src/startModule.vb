@@ -11,6 +11,9 @@ Imports RegistX
 
 Module startModule
 
+    Private mb_userCreated As Boolean = False
+    Private mb_backupError As Boolean = False
+
     Sub Main()
         Console.BackgroundColor = ConsoleColor.Gray
         Console.ForegroundColor = ConsoleColor.White
@@ -178,9 +181,10 @@ Module startModule
         Console.BackgroundColor = ConsoleColor.DarkGray
         Console.ForegroundColor = ConsoleColor.White
         Console.WriteLine("ローカルサーバーのサーバー化の準備をしています。")
-        ' The steps run in this order whatever each returns: procedures are dropped before the
+        ' The steps run in this order: procedures are dropped before the
         ' export, the bacpac is exported before the import, and the database is imported before
-        ' users are added. The local service is stopped last. ue_AzureImport and Ue_createUser
+        ' users are added. The local service is stopped last, and only after the import and the
+        ' user creation succeed. ue_AzureImport and Ue_createUser
         ' each show the login dialog.
         ue_ServerSQL()
         Console.BackgroundColor = ConsoleColor.DarkGreen
@@ -202,7 +206,9 @@ Module startModule
         Console.ForegroundColor = ConsoleColor.White
         Console.WriteLine("AZUREにデータをインポートしています。")
         Console.BackgroundColor = ConsoleColor.Black
-        ue_AzureImport()
+        If ue_AzureImport() = False Then
+            Exit Sub
+        End If
         Console.BackgroundColor = ConsoleColor.DarkGreen
         Console.ForegroundColor = ConsoleColor.White
         Console.WriteLine("AZUREにデータのインポートが完了しました。")
@@ -212,6 +218,9 @@ Module startModule
         Console.WriteLine("AZUREにユーザーを追加しています。")
         Console.BackgroundColor = ConsoleColor.Black
         Ue_createUser()
+        If mb_userCreated = False Then
+            Exit Sub
+        End If
         Console.BackgroundColor = ConsoleColor.DarkGreen
         Console.ForegroundColor = ConsoleColor.White
         Console.WriteLine("AZUREにユーザーの追加が完了しました。")
@@ -376,9 +385,12 @@ Module startModule
             dbspec.Edition = DacAzureEdition.Business
             dbspec.MaximumSize = 2
 
-            dacServices.ImportBacpac(bacPk, dataBaseName)
+            dacServices.ImportBacpac(bacPk, dataBaseName, dbspec)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            Return False
+        Finally
+            bacPk.Dispose()
         End Try
         Return True
 
@@ -528,6 +540,7 @@ Module startModule
 
     'Azure環境のユーザー作成
     Private Sub Ue_createUser()
+        mb_userCreated = False
         Dim log As New login
         log.ShowDialog()
         If log.ib_rt = False Then
@@ -632,6 +645,7 @@ Module startModule
 
         SetIniFile("database", "userid", "user1")
         SetIniFile("database", "dbpass", "")
+        mb_userCreated = True
 
     End Sub
 
@@ -866,6 +880,9 @@ Module startModule
             dacServices.ImportBacpac(bacPk, dataBaseName, options)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            Return False
+        Finally
+            bacPk.Dispose()
         End Try
         ' Cloud "0" together with the local instance and sa marks local mode. Ue_createUser writes
         ' cloud "1" with the Azure values.
@@ -1050,7 +1067,11 @@ Module startModule
                 New SqlInfoMessageEventHandler(AddressOf SqlConnect_InfoMassage)
 
             'SQL を実行する
+            mb_backupError = False
             cmd.ExecuteNonQuery()
+            If mb_backupError Then
+                Return False
+            End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)
             Return False
@@ -1170,6 +1191,7 @@ Module startModule
                     'エラー処理
                     cn.FireInfoMessageEventOnUserErrors = False
 
+                    mb_backupError = True
                     '例外の発生
                     Throw New ApplicationException(errorMessage.ToString())
 
