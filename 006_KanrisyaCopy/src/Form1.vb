@@ -115,8 +115,16 @@ Public Class Form1
         Dim compmoto As String
         Dim compsaki As String
 
+        If cmb_moto.SelectedIndex < 0 OrElse cmb_saki.SelectedIndex < 0 Then
+            Exit Sub
+        End If
         compmoto = CompListMoto(cmb_moto.SelectedIndex)
         compsaki = CompListSaki(cmb_saki.SelectedIndex)
+
+        If compmoto = compsaki Then
+            MessageBox.Show("コピー元とコピー先が同じです。")
+            Return
+        End If
 
         Using sqlcon1 As New SqlConnection(constr)
             sqlcon.Open()
@@ -160,6 +168,9 @@ Public Class Form1
                 If sqlcon.State = ConnectionState.Open Then
                     sqlcon.Close()
                 End If
+                Const str1 As String = "処理に失敗しました。" & vbCr & vbLf
+                MessageBox.Show(str1 & ex.Message)
+                Return
             Finally
                 If sqlcon.State = ConnectionState.Open Then
                     sqlcon.Close()
