@@ -21,6 +21,13 @@ Module Module1
         Exit Sub
       End If
 
+      For Each inputFile As String In files
+        If String.Compare(System.IO.Path.GetFullPath(inputFile), System.IO.Path.GetFullPath(dialog.FileName), True) = 0 Then
+          System.Windows.Forms.MessageBox.Show("結合するファイルは保存先に指定できません。")
+          Exit Sub
+        End If
+      Next
+
       If System.IO.File.Exists(dialog.FileName) Then
         System.IO.File.Delete(dialog.FileName)
       End If
@@ -32,6 +39,7 @@ Module Module1
 
         For fileCount As Integer = 0 To files.Length - 1
           Dim reader As New PdfReader(files(fileCount).ToString)
+          Try
 
           If fileCount = 0 Then
             ' The first file's first page, with its rotation, sets the page size. The document is
@@ -51,8 +59,20 @@ Module Module1
 
           Next
 
-          reader.Close()
+          Finally
+            reader.Close()
+          End Try
         Next
+
+        ' The output is finalized before any input is deleted.
+        If Not wirter Is Nothing Then
+          wirter.Close()
+          wirter = Nothing
+        End If
+        If Not pdf Is Nothing Then
+          pdf.Close()
+          pdf = Nothing
+        End If
 
         'PDFファイルの操作完了後、削除する。
 

@@ -35,4 +35,31 @@ Public Class PdfMargeTest
         Assert.Empty(Directory.GetFiles(dir, "*.pdf"))
     End Sub
 
+    <Fact>
+    Public Sub AnInputChosenAsTheOutputIsKept()
+        Dim dir = Path.Combine(Path.GetTempPath(), "pdfmarge" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        MakePdf(Path.Combine(dir, "a.pdf"), 1)
+        MakePdf(Path.Combine(dir, "b.pdf"), 2)
+
+        ' Saving over an existing file is confirmed with Yes, as a user would.
+        AnswerFileDialog(Path.Combine(dir, "a.pdf"))
+        Dim yes As New Timer With {.Interval = 100}
+        AddHandler yes.Tick, Sub()
+                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                     If f.GetType().Name <> "MessageBoxForm" Then Continue For
+                                     f.DialogResult = DialogResult.Yes
+                                 Next
+                             End Sub
+        yes.Start()
+        Dim main = Reflection.Assembly.Load("PdfMarge").GetType("PdfMarge.Module1").GetMethod("Main", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+        main.Invoke(Nothing, New Object() {New String() {dir}})
+        yes.Stop()
+
+        Dim reader As New PdfReader(Path.Combine(dir, "a.pdf"))
+        Assert.Equal(1, reader.NumberOfPages)
+        reader.Close()
+        Assert.True(File.Exists(Path.Combine(dir, "b.pdf")))
+    End Sub
+
 End Class
