@@ -139,8 +139,8 @@ Public Class FrmLookupCust
         strSQL = strSQL & "Customer.seikyu_flg "
         strSQL = strSQL & "FROM Customer "
 
-        ' isFirstTime is cleared only in fp_list_EditModeOn, so if the first query shows no rows,
-        ' the next search click repeats this exact-match query.
+        ' isFirstTime is cleared in fp_list_EditModeOn and before a user-started search, so only
+        ' the initial query uses this exact-match filter.
         If isFirstTime = True Then  '2015.02.03
             '-------------------------------------------------------------------------------
             ' 初期表示時はデータを検索した結果をすべて表示する
@@ -232,6 +232,7 @@ Public Class FrmLookupCust
         If MSSSqlConnect(gs_inipath, cn) = False Then Return  '2015.02.02
 
         '2013.10.02
+        Try
         Using cm As New OleDb.OleDbCommand
             cm.Connection = cn
             cn.Open()
@@ -345,15 +346,19 @@ Public Class FrmLookupCust
             End Using
 
         End Using
-        If cn.State = ConnectionState.Open Then cn.Close()
+        Finally
+            If cn.State = ConnectionState.Open Then cn.Close()
+            cn.Dispose()
 
-        Cursor = Cursors.Default
+            Cursor = Cursors.Default
+        End Try
 
     End Sub
 
     Private Sub ue_select(ByVal row As Integer)
 
-        ' The count row has nothing in column 13, so selecting it gives id 0 and an empty name.
+        ' The count row has nothing in column 13, so it is not selectable.
+        If fps_list.Cells(row, 13).Value Is Nothing Then Exit Sub
         il_id = CLng(fps_list.Cells(row, 13).Value)    '20150205
         is_name = fps_list.Cells(row, 14).Text
         is_add1 = fps_list.Cells(row, 6).Text
@@ -372,6 +377,7 @@ Public Class FrmLookupCust
 
     Private Sub cb_query_Click(sender As Object, e As EventArgs) Handles cb_query.Click
 
+        isFirstTime = False
         ue_query()
 
     End Sub
@@ -530,6 +536,7 @@ Public Class FrmLookupCust
     Private Sub txb_data_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txb_data.KeyPress
         ' Enter in the search box runs the query directly instead of moving focus.
         If e.KeyChar = vbCr Then
+            isFirstTime = False
             ue_query()
         End If
     End Sub

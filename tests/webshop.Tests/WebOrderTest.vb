@@ -57,6 +57,25 @@ Partial Public Class WebOrderTest
     End Sub
 
     <Fact>
+    Public Sub TheCustomerLookupSearchesWhatIsTypedWhenTheOrdersNameFindsNoOne()
+        Dim cust = New Random().Next(800000, 899999)
+        Db.Exec("INSERT INTO Customer (company_cd, Customer_id, Customer_name, Customer_tel, Customer_add1, non_search_flg, seikyu_flg, send_flg, receive_flg) VALUES ('001', @p0, N'検索' + CAST(@p0 AS nvarchar(10)), '0312345678', N'東京都', '0', '0', '1', '0')", cust)
+        Dim listed As Integer = -1
+        Using frm As New Cls_takuhai.FrmLookupCust With {.is_name = "該当なし", .is_tel = "0000000000"}
+            Dialogs.OnNextDialog(Sub(f)
+                                     Find(Of RadioButton)(f, "rb_name").Checked = True
+                                     Find(Of TextBox)(f, "txb_data").Text = "検索" & cust
+                                     Find(Of Button)(f, "cb_query").PerformClick()
+                                     listed = Find(Of FarPoint.Win.Spread.FpSpread)(f, "fp_list").ActiveSheet.RowCount
+                                     f.Close()
+                                 End Sub)
+            frm.ShowDialog()
+        End Using
+        ' One customer and the count row.
+        Assert.Equal(2, listed)
+    End Sub
+
+    <Fact>
     Public Sub AWrongLoginFetchesNothing()
         Dim orderno = 900000 + New Random().Next(99999)
         PutOrder(orderno)
