@@ -122,6 +122,7 @@ Public Class Frm_syohin_upload
         End If
 
         '' 検索処理
+        Try
         Using cmd As New OleDbCommand()
             cmd.Connection = adoConn
             adoConn.Open()
@@ -210,11 +211,14 @@ Public Class Frm_syohin_upload
                 End If
             End Using
         End Using
+        Finally
         If adoConn.State = ConnectionState.Open Then
             adoConn.Close()
         End If
+        adoConn.Dispose()
 
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     ''' <summary>
@@ -325,12 +329,11 @@ Public Class Frm_syohin_upload
                                         img.Dispose()
                                         dir_list.Add(dir & ".jpg") 'tempに保存した画像
                                         filename_list.Add(row_id & ".JPG")
+                                        fps_list.Cells(ll_Cntr2, 13).Value = 1
                                     Catch ex As Exception
-
+                                        ' Without a usable image file, no image attribute is sent.
+                                        fps_list.Cells(ll_Cntr2, 13).Value = 0
                                     End Try
-                                    ' Set to 1 whenever an image is stored, even if writing or
-                                    ' converting it threw above.
-                                    fps_list.Cells(ll_Cntr2, 13).Value = 1
                                 Else
                                     fps_list.Cells(ll_Cntr2, 13).Value = 0
                                 End If
@@ -431,10 +434,12 @@ Public Class Frm_syohin_upload
                         Return False
                     End If
                 End If
-                ' Clears the changed flag for every row, changed or not.
-                fps_list.Cells(ll_Cntr, 6).Value = 0
             Next ll_Cntr
             adoTrn.Commit()
+            ' Clears the changed flag for every row, changed or not.
+            For ll_Cntr = 0 To fps_list.RowCount - 1
+                fps_list.Cells(ll_Cntr, 6).Value = 0
+            Next ll_Cntr
 
         Catch exc As Exception
             adoTrn.Rollback()
@@ -493,8 +498,8 @@ Public Class Frm_syohin_upload
             End If
             ' A reply other than "ok" for this code stops before the database is touched. A code
             ' missing from ht_postid counts as success.
-            If ht_postid.ContainsKey(wstrcode) Then
-                If ht_postid.Item(wstrcode) <> "ok" Then
+            If ht_postid.ContainsKey(wstrcode.PadLeft(10, "0")) Then
+                If ht_postid.Item(wstrcode.PadLeft(10, "0")) <> "ok" Then
                     MessageBox.Show("webデータの削除に失敗しました。")
                     Exit Sub
                 End If
@@ -520,6 +525,9 @@ Public Class Frm_syohin_upload
             Exit Sub
         End If
 
+        If mod_flg Then
+            ue_update_closing()
+        End If
         Call ue_query()
 
         Call sWaitTime(1000, "削除しました")
@@ -744,10 +752,12 @@ Public Class Frm_syohin_upload
                         Exit Sub
                     End If
                 End If
-                ' Clears the changed flag for every row, changed or not.
-                fps_list.Cells(ll_Cntr, 6).Value = 0
             Next ll_Cntr
             adoTrn.Commit()
+            ' Clears the changed flag for every row, changed or not.
+            For ll_Cntr = 0 To fps_list.RowCount - 1
+                fps_list.Cells(ll_Cntr, 6).Value = 0
+            Next ll_Cntr
 
         Catch exc As Exception
             adoTrn.Rollback()
@@ -1013,7 +1023,7 @@ Public Class Frm_syohin_upload
         'データの取得
         strSql = "Select web_soryo_id, web_soryo_name From web_soryo_h "
         ' Only rates with a web key are offered, because the upload sends the key, not the id.
-        strSql += "Where ( web_key Is Not Null Or web_key <> '' ) Order By web_soryo_id"
+        strSql += "Where ( web_key Is Not Null And web_key <> '' ) Order By web_soryo_id"
 
         If MySqlSelect(GlovalValiable.gs_inipath, strSql, objDs) = False Then Exit Sub
 
