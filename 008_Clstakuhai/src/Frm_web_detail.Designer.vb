@@ -1033,7 +1033,7 @@ Partial Class Frm_web_detail
         '
         'cms_dentype
         '
-        Me.cms_dentype.Name = "cms_nyukin"
+        Me.cms_dentype.Name = "cms_dentype"
         Me.cms_dentype.Size = New System.Drawing.Size(61, 4)
         '
         'GcResize1
