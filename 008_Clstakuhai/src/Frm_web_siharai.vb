@@ -135,13 +135,15 @@ Public Class Frm_web_siharai
 
                 End If
 
-                ' Clears the flag on every row, flagged or not, so a later save writes only rows
-                ' edited after this one.
-                fps_list.Cells(n, 3).Value = 0
-
             Next
 
             myTrans.Commit()
+
+            ' Clears the flag on every row, flagged or not, so a later save writes only rows
+            ' edited after this one.
+            For n As Integer = 0 To fps_list.RowCount - 1
+                fps_list.Cells(n, 3).Value = 0
+            Next
 
         Catch ex As Exception
             myTrans.Rollback()
