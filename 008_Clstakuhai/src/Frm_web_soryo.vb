@@ -67,6 +67,7 @@ Public Class Frm_web_soryo
             Exit Sub
         End If
 
+        Try
         Using cm As New OleDb.OleDbCommand 'コマンドオブジェクト
 
             cm.Connection = cn
@@ -129,12 +130,15 @@ Public Class Frm_web_soryo
                 End If
             End Using
         End Using
+        Finally
 
-        ' The connection is not in a Using block, so it is closed here only when no exception
-        ' occurred above.
+        ' The connection is not in a Using block, so it is closed and disposed here, also when an
+        ' exception occurred above.
         If cn.State = ConnectionState.Open Then
             cn.Close()
         End If
+        cn.Dispose()
+        End Try
 
         Me.Cursor = Cursors.Default
 
@@ -156,7 +160,12 @@ Public Class Frm_web_soryo
         Dim strsend As String
         ' The XML is built before any database change and holds only rows whose column 5 is 1, so
         ' it must run before the loop below resets those flags.
-        strsend = Cls_upload.SignOn("update", CreateXmlUpd, phpname, "")
+        Dim strxml As String = CreateXmlUpd()
+        If strxml Is Nothing Then
+            Me.Cursor = Cursors.Default
+            Return False
+        End If
+        strsend = Cls_upload.SignOn("update", strxml, phpname, "")
 
         '文字列をネットに送信する
         If Cls_upload.WebUpload(strsend, itemname, ht_postid) = False Then
@@ -235,6 +244,15 @@ Public Class Frm_web_soryo
                     ' restores the cursor.
                     If ParmExecuteTranSaction(ls_sql, strField, strValue, cn, tran) = False Then
                         tran.Rollback()
+                        ' Rows already passed get their flag back, with the key the web returned,
+                        ' so the next save sends them again.
+                        For li_back As Integer = 0 To li_row
+                            Dim back_id As String = fps_list.Cells(li_back, 3).Value.ToString
+                            If ht_postid.ContainsKey(back_id) Then
+                                fps_list.Cells(li_back, 4).Value = CStr(ht_postid(back_id))
+                                fps_list.Cells(li_back, 5).Value = 1
+                            End If
+                        Next
 
                         If cn.State = ConnectionState.Open Then
                             cn.Close()
@@ -416,7 +434,7 @@ Public Class Frm_web_soryo
                 strsql = strsql & "ORDER BY KEN_DATA.SORTNO_TAKUHAI"
 
                 If MySqlSelect(GlovalValiable.gs_inipath, strsql, dt) = False Then
-                    Return False
+                    Return Nothing
                 End If
 
                 For Each dr As DataRow In dt.Tables(0).Rows
@@ -542,7 +560,7 @@ Public Class Frm_web_soryo
                 li_NextCol = li_ActiveCol
                 '現在アクティブになっているセルが列と行の両方とも最後の場合、移動しない
                 If (li_ActiveRow = fps_list.RowCount - 1) And _
-                   (li_ActiveCol = 0) Then
+                   (li_ActiveCol = 1) Then
                 Else
                     Select Case li_ActiveCol
                         ' From column 1, Enter goes down one row and stays in column 1.
