@@ -18,9 +18,8 @@ Public Class Frm_web_torikomi
 			wk.ImportOrder()
 
 		Catch ex As Exception
-			' If the import throws, loading stops here: the columns are not hidden or locked and
-			' the first search never runs, so the list stays empty.
-			Exit Sub
+			' If the import throws, the error is shown and loading goes on with the existing data.
+			MessageBox.Show(ex.Message)
 		End Try
 
 		' Columns 10 and 11 carry the order number and date that ue_select reads to open the
@@ -173,6 +172,14 @@ Public Class Frm_web_torikomi
 	End Sub
 
 	Private Sub fp_list_CellDoubleClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs) Handles fp_list.CellDoubleClick
+		If e.RowHeader = True Then
+			Exit Sub
+		End If
+
+		If e.ColumnHeader = True Then
+			Exit Sub
+		End If
+
 		ue_select(e.Row)
 	End Sub
 
