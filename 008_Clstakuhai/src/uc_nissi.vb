@@ -5,7 +5,7 @@ Public Class uc_nissi
 
     ''' <summary>
     ''' Anchor row for Shift-click range checking in column 1. It moves only when the clicked row's
-    ''' box reads checked at the time of the click.
+    ''' box reads checked at the time of the click, and returns to 0 whenever the sheet is reloaded.
     ''' </summary>
     Private il_lastclickedrow As Long = 0
     ''' <summary>
@@ -109,6 +109,7 @@ Public Class uc_nissi
         fps_list.ActiveColumnIndex = 0
         ' An empty result leaves the sheet with no rows and nothing focused.
         fps_list.RowCount = 0
+        il_lastclickedrow = 0
 
         If ds.Tables(0).Rows.Count > 0 Then  'データがあった時
             Dim ll_rowcnt As Integer = 0
@@ -355,12 +356,14 @@ Public Class uc_nissi
                         Return False
                     End If
                 End If
+            Next
+            ' One transaction, so either every flagged row is cleared locally or none is.
+            myTrans.Commit()
+            For li_row = 0 To fps_list.RowCount - 1
                 ' Runs for every row, flagged or not. The Retrieve after commit reloads the real
                 ' flags anyway.
                 fps_list.Cells(li_row, 7).Value = 0
             Next
-            ' One transaction, so either every flagged row is cleared locally or none is.
-            myTrans.Commit()
         Catch exx As Exception
             myTrans.Rollback()
             MessageBox.Show(exx.Message)
@@ -617,9 +620,9 @@ Public Class uc_nissi
                 li_row = fps_list.ActiveRowIndex
                 li_column = fps_list.ActiveColumnIndex
 
-                ' Enter on column 0 of the last row stays put. From column 1 it moves down to the
-                ' next row's checkbox; elsewhere it moves right.
-                If li_row = fps_list.RowCount - 1 And li_column = 0 Then
+                ' Enter on column 0 or 1 of the last row stays put. From column 1 it moves down to
+                ' the next row's checkbox; elsewhere it moves right.
+                If li_row = fps_list.RowCount - 1 And (li_column = 0 Or li_column = 1) Then
                     'どこにもいかない
                 ElseIf li_column = 1 Then
                     'チェックボックスからタイトルに
