@@ -175,7 +175,12 @@ Public Class uc_theme
                 End While
             End Using
         Catch ex As Exception
-
+            ComboBox1.Items.Clear()
+            ht_preview.Clear()
+            ht_activate.Clear()
+            ht_template.Clear()
+            ht_stylesheet.Clear()
+            MessageBox.Show(ex.Message)
         End Try
 
 
