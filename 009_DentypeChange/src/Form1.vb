@@ -176,6 +176,9 @@ Public Class Form1
         Dim DentypeSaki As String
 
         ' This mapping relies on each list matching its combo box item for item.
+        If cmb_kanrisya.SelectedIndex < 0 OrElse cmb_denmoto.SelectedIndex < 0 OrElse cmb_densaki.SelectedIndex < 0 Then
+            Exit Sub
+        End If
         CompCD = CompListMoto(cmb_kanrisya.SelectedIndex)
         DentypeMoto = DenpListMoto(cmb_denmoto.SelectedIndex)
         DentypeSaki = DenpListSaki(cmb_densaki.SelectedIndex)
@@ -233,6 +236,9 @@ Public Class Form1
 
                 End If
 
+                MessageBox.Show("処理に失敗しました。" + vbCrLf + ex.Message)
+                Exit Sub
+
             Finally
 
                 If sqlcon.State = ConnectionState.Open Then
@@ -259,11 +265,13 @@ Public Class Form1
 
         ue_queryComp("select company_cd , Company_name From m_company")
 
-        ' This assumes m_company returned at least one row, so SelectedIndex is 0 and not -1.
-        ue_queryDenp("select dentype, denname from dentype " &
-                   "Where company_cd = @company_cd and " &
-                   "hyoji_flg = '1' " &
-                   "Order By dentype", New SqlParameter("@company_cd", CompListMoto(cmb_kanrisya.SelectedIndex)))
+        ' This runs only when m_company returned at least one row, so SelectedIndex is 0 and not -1.
+        If cmb_kanrisya.SelectedIndex >= 0 Then
+            ue_queryDenp("select dentype, denname from dentype " &
+                       "Where company_cd = @company_cd and " &
+                       "hyoji_flg = '1' " &
+                       "Order By dentype", New SqlParameter("@company_cd", CompListMoto(cmb_kanrisya.SelectedIndex)))
+        End If
 
         ' The handler is attached only after the first load. Setting SelectedIndex inside
         ' ue_queryComp would otherwise call ue_queryDenp while sqlcon is still open, and a second

@@ -53,6 +53,21 @@ Public Class CopyToolsTest
     End Sub
 
     <Fact>
+    Public Sub DentypeChangeDoesNothingForACompanyWithoutSlipTypes()
+        Db.Exec("INSERT INTO m_company (company_cd, company_name) VALUES ('712', N'伝票なし')")
+        ProgramSettings.PointAtTestDatabase("DentypeChange")
+        Dim messages = Dialogs.CollectMessages()
+
+        Using form As New DentypeChange.Form1
+            form.Show()
+            Find(Of ComboBox)(form, "cmb_kanrisya").SelectedItem = "伝票なし"
+            Find(Of Button)(form, "Button1").PerformClick()
+        End Using
+
+        Assert.DoesNotContain("完了しました。", messages)
+    End Sub
+
+    <Fact>
     Public Sub KanrisyaCopyRefusesToCopyACompanyOntoItself()
         Db.Exec("INSERT INTO m_company (company_cd, company_name) VALUES ('703', N'自分')")
         Db.Exec("INSERT INTO m_tekiyo (company_cd, tekiyo_cd, tekiyo_name) VALUES ('703', '01', N'摘要')")
