@@ -355,6 +355,7 @@ Module Mod_DB
         Try
             dr = cmd.ExecuteReader()
         Catch oleDbEx As Exception
+            If connection_new.State = ConnectionState.Open Then connection_new.Close()
             MessageBox.Show("読み込み失敗")
             Return False
         End Try
