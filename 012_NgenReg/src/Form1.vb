@@ -122,15 +122,15 @@ Public Class Form1
 
         End Try
 
-        ' Install runs only after both uninstall passes. Here ngen receives only the quoted path,
-        ' unlike the uninstall passes, which pass "uninstall" first.
+        ' Install runs only after both uninstall passes. Here ngen receives "install" before the
+        ' quoted path, as the uninstall passes pass "uninstall" first.
         For Each strFile1 In strfile
 
 
             ' NGENのコマンドライン(32bit)
             Dim p As New System.Diagnostics.ProcessStartInfo( _
                 "C:\Windows\Microsoft.NET\Framework\v4.0.30319\ngen.exe", _
-                """" & My.Application.Info.DirectoryPath & "\" & strFile1 & """")
+                "install """ & My.Application.Info.DirectoryPath & "\" & strFile1 & """")
 
             '起動するウィンドウを非表示にする
             p.WindowStyle = ProcessWindowStyle.Hidden
@@ -155,7 +155,7 @@ Public Class Form1
                 ' NGENのコマンドライン(64bit)
                 Dim p1 As New System.Diagnostics.ProcessStartInfo( _
                     "C:\Windows\Microsoft.NET\Framework64\v4.0.30319\ngen.exe", _
-                    """" & My.Application.Info.DirectoryPath & "\" & strFile1 & """")
+                    "install """ & My.Application.Info.DirectoryPath & "\" & strFile1 & """")
 
                 '起動するウィンドウを非表示にする
                 p1.WindowStyle = ProcessWindowStyle.Hidden
