@@ -238,10 +238,10 @@ Public Class Frm_add_ikkatu_henkan
 
             Next
 
-            If fps_list.RowCount > 0 Then
+            If fps_list.RowCount > 2 Then
 
-                fps_list.ActiveRowIndex = 1
-                fps_list.SetActiveCell(0, 3)
+                fps_list.ActiveRowIndex = 2
+                fps_list.SetActiveCell(2, 3)
             End If
 
         
@@ -252,7 +252,7 @@ Public Class Frm_add_ikkatu_henkan
 
     Private Function ue_preupdate() As Boolean
         '更新準備（チェック）
-        If fps_list.RowCount <= 0 Then
+        If fps_list.RowCount <= 2 Then
             MessageBox.Show("登録の対象となるデータはありません。")
             Return False
         End If
@@ -354,10 +354,13 @@ Public Class Frm_add_ikkatu_henkan
                     End If
 
                 End If
-                fps_list.Cells(i + 1, 8).Value = 0
             Next
 
             db_tran.Commit()
+
+            For i As Integer = 2 To fps_list.RowCount - 1 Step 2
+                fps_list.Cells(i + 1, 8).Value = 0
+            Next
 
         Catch ex As Exception
             db_tran.Rollback()
@@ -432,7 +435,8 @@ Public Class Frm_add_ikkatu_henkan
                 ' Enter moves right up to column_maxNo, then wraps to column 3 two rows down,
                 ' staying on the same kind of row in the next pair. On the last row's final column
                 ' it stays put.
-                If Row = fps_list.RowCount - 1 And Col = column_maxNo Then
+                If Row >= fps_list.RowCount - 2 And Col = column_maxNo Then
+                    Exit Sub
                 ElseIf Col = column_maxNo Then
                     Row = Row + 2
                     Col = 3
@@ -507,6 +511,9 @@ Public Class Frm_add_ikkatu_henkan
         Select Case m_TelDB.Open()
             Case TdbOpenStatus.CantOpen
                 MsgBox("電話番号辞書がオープンできませんでした", vbCritical)
+                ReDim TelData(6, 0)
+                canceled = True
+                Exit Sub
             Case TdbOpenStatus.SerialError
                 MsgBox("シリアルNoまたはライセンスキーが正しくありません", vbCritical)
         End Select
