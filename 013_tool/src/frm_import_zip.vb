@@ -99,6 +99,7 @@ Public Class frm_import_zip
 
         Catch ex As Exception
             MessageBox.Show("郵便番号データ初期化に失敗しました。" & ex.Message)
+            Exit Sub
         End Try
 
         lbl_SYORI.Text = "郵便番号データを読み込みを開始します。"
@@ -114,12 +115,16 @@ Public Class frm_import_zip
         i = 1
 
         Dim cn As New OleDbConnection
-        If MSSSqlConnect(cn, True) = False Then Exit Sub
+        If MSSSqlConnect(cn, True) = False Then
+            sr.Close()
+            Exit Sub
+        End If
 
         Try
             cn.Open()
         Catch ex As Exception
             If cn.State = ConnectionState.Open Then cn.Close()
+            sr.Close()
             Me.Cursor = Cursors.Default
             MessageBox.Show("接続に失敗しました。")
             Exit Sub
