@@ -122,7 +122,7 @@ Public Class Form1
 
             ' Every slip type also gets three generic items (line, circle, text) with X and Y of
             ' 0. Their w, h and FontSize stay empty.
-            For Each dr As DataRow In DirectCast(cmb_dentype.DataSource, DataTable).Rows
+            For Each dr As DataRow In If(TryCast(cmb_dentype.DataSource, DataTable), New DataTable).Rows
                 Dim r As DataRow = Print_data.NewRow()
                 r("ID") = "LINE"
                 r("Dentype") = dr("dentype").ToString
@@ -338,10 +338,11 @@ Public Class Form1
             Next
 
             ' Writes all rows of every slip type, not just the filtered ones. A failed write is
-            ' ignored and the preview is still built.
+            ' reported and no preview is built.
             ds_data.WriteXml(My.Application.Info.DirectoryPath & "\fixdenprint.xml")
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            Exit Sub
         End Try
 
 
@@ -509,6 +510,7 @@ Public Class Form1
         ' The call reports success only by returning "ok". Any other string is treated as failure.
         If ret <> "ok" Then
             MessageBox.Show("印刷発行の呼び出しに失敗しました。")
+            print.FixmodeFlg = False
         Else
             ' The preview shows the document the call left in print.PrintSampledata.
             Me.PrintPreviewControl1.Document = print.PrintSampledata
