@@ -211,7 +211,7 @@ Public Class richtextex
             s = cmb.Text
         End If
 
-        Dim f As New Font("ＭＳ ゴシック", 12)
+        Dim f As Font = Nothing
         Select Case e.Index
             Case 0
                 f = New Font("ＭＳ ゴシック", 12)
@@ -229,9 +229,12 @@ Public Class richtextex
                 f = New Font("ＭＳ ゴシック", 24)
             Case 7
                 f = New Font("ＭＳ ゴシック", 36)
+            Case Else
+                f = New Font("ＭＳ ゴシック", 12)
         End Select
         ' Row height follows the measured text, so the 36pt row is much taller than the 8pt row.
         e.ItemHeight = CInt(e.Graphics.MeasureString(s, f).Height)
+        f.Dispose()
     End Sub
     ' 太字選択/解除処理
     Private Sub cb_bold_Click()
@@ -279,7 +282,7 @@ Public Class richtextex
             End If
             rt_honbun.SelectionFont = ft
         Catch ex As Exception
-
+            rt_honbun.SelectionFont = ft
         End Try
     End Sub
 
@@ -539,6 +542,7 @@ Public Class richtextex
 
         If f_link.is_url.Trim = "" Then
             ' キャンセル時処理
+            f_link.Dispose()
             Exit Sub
         End If
 
@@ -626,6 +630,7 @@ Public Class richtextex
             rt_honbun.SelectionProtected = False
 
         End If
+        f_link.Dispose()
     End Sub
 
     ' リンクの削除処理
@@ -694,7 +699,10 @@ Public Class richtextex
         frm.maxrow = maxrow
         frm.ShowDialog()
 
-        If frm.DialogResult <> Windows.Forms.DialogResult.OK Then Exit Sub
+        If frm.DialogResult <> Windows.Forms.DialogResult.OK Then
+            frm.Dispose()
+            Exit Sub
+        End If
         ds_photo = frm.ds_photo
         maxrow = frm.maxrow
         If frm.is_action = "Insert" Then
@@ -704,12 +712,17 @@ Public Class richtextex
         ElseIf frm.is_action = "Delete" Then
             PuctureDelete(frm.selectkey)
         End If
+        frm.Dispose()
     End Sub
 
 
     ' 挿入済み画像一覧
     Private Sub cb_picture_list_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_picture_list.Click
         ' Rows flagged "3" are queued for deletion and are not counted as inserted.
+        If ds_photo.Tables.Count = 0 Then
+            MessageBox.Show("挿入されている画像はありません。")
+            Exit Sub
+        End If
         Dim images() As DataRow = ds_photo.Tables(0).Select("modflg <> '3'")
         If images.Length <= 0 Then
             MessageBox.Show("挿入されている画像はありません。")
@@ -723,7 +736,10 @@ Public Class richtextex
         frm.ds_photo = ds_photo
         frm.ShowDialog()
 
-        If frm.DialogResult <> Windows.Forms.DialogResult.OK Then Exit Sub
+        If frm.DialogResult <> Windows.Forms.DialogResult.OK Then
+            frm.Dispose()
+            Exit Sub
+        End If
         ds_photo = frm.ds_photo
         If frm.is_action = "Delete" Then
             PuctureDelete(frm.selectkey)
@@ -797,7 +813,7 @@ Public Class richtextex
         ' Only rows flagged "2" or "3" reach the database; "1" rows are skipped. Processing stops
         ' with False at the first failed statement, and statements already run are not undone
         ' here.
-        If ds_photo.Tables(0).Rows.Count > 0 Then
+        If ds_photo.Tables.Count > 0 AndAlso ds_photo.Tables(0).Rows.Count > 0 Then
             ls_sql = ""
             For Each dr In ds_photo.Tables(0).Rows
                 If dr("modflg").ToString = "2" Then
@@ -941,6 +957,7 @@ Public Class richtextex
 
         If f_link.is_url.Trim = "" Then
             ' キャンセル時処理
+            f_link.Dispose()
             Exit Sub
         End If
 
@@ -1003,6 +1020,7 @@ Public Class richtextex
             rt_honbun.SelectionProtected = False
 
         End If
+        f_link.Dispose()
     End Sub
     ' 画像リンクの削除処理
     Private Sub 画像リンクの削除ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 画像リンクの削除ToolStripMenuItem.Click
