@@ -297,6 +297,7 @@ Public Class FrmLookupCust
         ls_sql = ls_sql & "Customer.Customer_id"
 
         Dim cn As OleDbConnection = New OleDbConnection
+        Try
 
         ' Gives up quietly when no connection can be made, leaving the list as it was.
         If MSSSqlConnect(cn, True) = False Then Exit Sub
@@ -432,6 +433,9 @@ Public Class FrmLookupCust
         End Using
 
         If cn.State = ConnectionState.Open Then cn.Close()
+        Finally
+            cn.Dispose()
+        End Try
 
         '依頼者の場合チェック無しの人数を表示
         ds = New DataSet
@@ -441,9 +445,10 @@ Public Class FrmLookupCust
         ' quoting in one branch silently breaks its count.
         If MySqlSelect(ls_sql.Replace("Customer.non_search_flg = '0'", "Customer.non_search_flg = '1'"), ds, True) = False Then
             ds.Dispose()
+            lbl_taisyonin.Text = ""
+        Else
+            lbl_taisyonin.Text = ds.Tables(0).Rows.Count.ToString("#,##0") & " 人"
         End If
-
-        lbl_taisyonin.Text = ds.Tables(0).Rows.Count.ToString("#,##0") & " 人"
 
         ds.Dispose()
 
@@ -578,7 +583,9 @@ Public Class FrmLookupCust
     Private Sub fp_list_KeyDown(sender As Object, e As KeyEventArgs) Handles fp_list.KeyDown
         Select Case (e.KeyData)
             Case Keys.Enter
-                Call ue_select(fps_list.ActiveRowIndex)
+                If fps_list.ActiveRowIndex >= 0 AndAlso fps_list.ActiveRowIndex < fps_list.RowCount - 1 Then
+                    Call ue_select(fps_list.ActiveRowIndex)
+                End If
         End Select
     End Sub
 
