@@ -249,7 +249,7 @@ Public Class FrmLookupSeikyu
         order = " ORDER BY Customer.Customer_kana, Customer.Customer_name, "
         ' This ORDER BY subquery holds the last placeholder, so its parameter must stay the last
         ' one added.
-        order = order & "( select Count(*) as kensu from Buy where Buy.seikyu_cd = ? and "
+        order = order & "( select Count(*) as kensu from Buy where Buy.company_cd = ? and "
         paramValues.Add(ClsGloval.gs_company)
         order = order & "Buy.seikyu_cd = Customer.Customer_id ) DESC, "
         order = order & "Customer.Customer_id"
@@ -262,6 +262,7 @@ Public Class FrmLookupSeikyu
             Exit Sub
         End If
         '２次元用SQL発行用変数
+        Try
         Using objCommand_rn As New OleDbCommand()
             objCommand_rn.Connection = objConnection
             objConnection.Open()
@@ -379,11 +380,14 @@ Public Class FrmLookupSeikyu
                 'SQLデータリーダー＆コネクションのクローズ
             End Using
         End Using
+        Finally
         If objConnection.State = ConnectionState.Open Then
             objConnection.Close()
         End If
+        objConnection.Dispose()
         'ステータスアロー
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 #End Region
 
@@ -391,6 +395,9 @@ Public Class FrmLookupSeikyu
     Private Sub ue_select(row As Integer)
         ' Read from the hidden columns, because the visible name cell stores its text in the
         ' button cell type.
+        If row < 0 OrElse row >= fps_list.RowCount OrElse fps_list.Cells(row, 13).Value Is Nothing Then
+            Return
+        End If
         il_id = fps_list.Cells(row, 13).Value
         is_name = fps_list.Cells(row, 14).Text
         '終了イベントを発生させる

@@ -73,6 +73,29 @@ Public Class LookupTest
     End Sub
 
     <Fact>
+    Public Sub BillingLookupListsTheMoreBilledOfTwoNamesakesFirst()
+        Db.Exec("DELETE FROM Customer WHERE company_cd = '773'")
+        Customer("773", 1, "KATO", "03-0000-0003")
+        Customer("773", 2, "KATO", "03-0000-0004")
+        For Each denno In {77301, 77302}
+            Db.Exec("INSERT INTO Buy (Denno, den_toroku_dt, company_cd, Customer_id, seikyu_cd) VALUES (@p0, @p1, '773', 2, 2)", denno, New Date(2023, 5, 1))
+        Next
+        Dim first As Object = Nothing
+        Using form As New FrmLookupSeikyu
+            form.SetValue(Glovals("773"))
+            Dialogs.OnNextDialog(Sub(f)
+                                     DirectCast(f.Controls.Find("rb_name", True)(0), RadioButton).Checked = True
+                                     f.Controls.Find("txb_data", True)(0).Text = "KATO"
+                                     DirectCast(f.Controls.Find("cb_query", True)(0), Button).PerformClick()
+                                     first = Sheet(f).Cells(0, 13).Value
+                                     f.Close()
+                                 End Sub)
+            form.ShowDialog()
+        End Using
+        Assert.Equal(2, CInt(first))
+    End Sub
+
+    <Fact>
     Public Sub ProductLookupFiltersBySearchCodeAndGivesTheCustomersOwnPrice()
         Db.Exec("DELETE FROM m_syohin WHERE company_cd = '773'")
         Db.Exec("DELETE FROM m_cust_tanka WHERE company_cd = '773'")
