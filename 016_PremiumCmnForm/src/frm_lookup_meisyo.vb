@@ -123,6 +123,7 @@ Public Class Frm_lookup_meisyo
                     Next
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
+                    fp_list.ResumeLayout(True)
                     Me.Cursor = Cursors.Default
                     Exit Sub
                 Finally
