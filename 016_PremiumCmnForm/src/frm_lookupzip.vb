@@ -132,6 +132,7 @@ Public Class frm_lookupzip
         If cmn.modMSSSql.MSSSqlConnect(dbcon, True) = False Then
             Return
         End If
+        Try
         Using dbcmd As New OleDb.OleDbCommand
             dbcmd.Connection = dbcon
             dbcon.Open()
@@ -180,9 +181,12 @@ Public Class frm_lookupzip
                 End If
             End Using
         End Using
+        Finally
         If (dbcon.State = ConnectionState.Open) Then
             dbcon.Close()
         End If
+        dbcon.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
