@@ -32,6 +32,8 @@ Public Class Cpt_label_print
 
         ' Clear the previous result so repeated queries do not append rows.
         ds.Clear()
+        pageStartKey.Clear()
+        pagePreViewFlg = True
         as_sqlstr = "SELECT * From PrintKoguti " & _
                     "Where UserName = SYSTEM_USER " &
                     "AND denno = '" & Replace(gs_dentype, "'", "''") & "' " & _
@@ -272,7 +274,7 @@ Public Class Cpt_label_print
             ' False so the FromPage jump is not repeated on following pages.
             If Not pagePreViewFlg Then
 
-                If il_page > e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange = PrintRange.SomePages And il_page > e.PageSettings.PrinterSettings.ToPage Then
                     e.HasMorePages = False
 
                     key = 0
