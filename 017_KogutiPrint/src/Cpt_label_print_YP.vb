@@ -62,6 +62,8 @@ Public Class Cpt_label_print_YP
         topmargin = topm
         Dim strSelect As String = ""
         ds.Clear()
+        pageStartKey.Clear()
+        pagePreViewFlg = True
 
         ' Doubling single quotes keeps gs_dentype inside the literal; SYSTEM_USER limits rows to
         ' the current login.
@@ -163,7 +165,7 @@ Public Class Cpt_label_print_YP
             If pagePreViewFlg = True Then
                 pageStartKey.Add(key)
             Else
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange <> Printing.PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     printStart = False
                 Else
                     e.HasMorePages = False
