@@ -60,6 +60,7 @@ Public Class Cpt_label_print_or
         Dim as_sql As String = ""
 
         ds.Clear()
+        pageStartKey.Clear()
 
         as_sql = "SELECT * From PrintKoguti "
         as_sql += "Where UserName = SYSTEM_USER"
@@ -99,7 +100,11 @@ Public Class Cpt_label_print_or
         If e.PageSettings.PrinterSettings.PrintRange = System.Drawing.Printing.PrintRange.SomePages And e.PageSettings.PrinterSettings.FromPage > 1 And printStart Then
             starterPageNo = e.PageSettings.PrinterSettings.FromPage
             '---------------------------------------------------------------
-            key = pageStartKey(starterPageNo - 1)
+            If starterPageNo <= pageStartKey.Count Then
+                key = pageStartKey(starterPageNo - 1)
+            Else
+                key = (starterPageNo - 1) * LabelClass.ColumnCount * LabelClass.RowCount
+            End If
             il_page = e.PageSettings.PrinterSettings.FromPage
         End If
         '----------------------------------------------------------------------
@@ -410,7 +415,7 @@ Public Class Cpt_label_print_or
                 pageStartKey.Add(key)
             End If
             If pagePreViewFlg = False Then
-                If il_page > e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange = System.Drawing.Printing.PrintRange.SomePages And il_page > e.PageSettings.PrinterSettings.ToPage Then
                     e.HasMorePages = False
                     key = 0
                     il_totalpage = il_page
