@@ -11,7 +11,7 @@ Public Class Cpt_label_print_unomati
     Dim ds As New DataSet
     Public LabelClass As KogutiInfo
     Public key As Integer
-    Public il_page As Integer
+    Public il_page As Integer = 1
     Public il_totalpage As Integer
     Public ag_status As Boolean = True
     ''' <summary>
@@ -73,6 +73,7 @@ Public Class Cpt_label_print_unomati
         topmargin = topm
         Dim strSelect As String = ""
         ds.Clear()
+        pageStartKey.Clear()
 
         ' Doubling single quotes keeps gs_dentype inside the SQL literal. SYSTEM_USER limits rows
         ' to the current login, and auto_no keeps queue order.
@@ -317,9 +318,9 @@ Public Class Cpt_label_print_unomati
                 ' During preview, record where the next page starts for later range printing.
                 pageStartKey.Add(key)
             Else
-                ' When printing, a page past ToPage ends the job and resets state for the next
-                ' one.
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                ' When printing a page range, a page past ToPage ends the job and resets state
+                ' for the next one.
+                If e.PageSettings.PrinterSettings.PrintRange <> Printing.PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     printStart = False
                 Else
                     e.HasMorePages = False
