@@ -165,7 +165,7 @@ Public Class Frm_Preview_Free
         End If
         ' The page margins are zeroed because the offsets are applied through left_m and top_m
         ' passed to ue_query.
-        Me.PrintPreviewControl1.Document.PrinterSettings.DefaultPageSettings.Margins = New System.Drawing.Printing.Margins(0, 0, 0, 0)
+        Me.PrintPreviewControl1.Document.DefaultPageSettings.Margins = New System.Drawing.Printing.Margins(0, 0, 0, 0)
         Return True
 
     End Function
