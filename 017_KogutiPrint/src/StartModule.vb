@@ -102,6 +102,7 @@ Public Class StartModule
                             FrmP.ShowDialog()
                             FrmP.Dispose()
                         End If
+                        FrmS.Dispose()
 
                     Case 222
                         Dim label As New KogutiInfo
@@ -157,11 +158,12 @@ Public Class StartModule
         Dim xmlSerializer As New System.Xml.Serialization.XmlSerializer(GetType(KogutiInfo()))
         Try
             ' FileMode.Open throws if the file does not exist; the message is shown below.
-            Dim fs As New FileStream(LablePath, FileMode.Open)
-            'ファイルを逆シリアル化する
-            loadClasses = CType(xmlSerializer.Deserialize(fs), KogutiInfo())
-            '閉じる
-            fs.Close()
+            Using fs As New FileStream(LablePath, FileMode.Open)
+                'ファイルを逆シリアル化する
+                loadClasses = CType(xmlSerializer.Deserialize(fs), KogutiInfo())
+                '閉じる
+                fs.Close()
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
