@@ -245,7 +245,6 @@ Public Class Cls_mailfilter
             Dim cd As String = Narrow(FieldValue("syohin_cd", i))
             If cd = "" Then
                 cd = "998"
-                'CreateSyohin looks for 998 outside the transaction: once per order
                 If Not made998 AndAlso def.CreateSyohin(company, con, tx) = False Then Return False
                 made998 = True
             End If

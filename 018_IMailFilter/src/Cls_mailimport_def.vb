@@ -198,7 +198,7 @@ Public Class Cls_mailimport_def
                     sbuy.Customer_tel2 = BlankCheckValue(Reader.Item("Customer_tel2"), TypeS.Str)   '電話番号2
                     ' Only the exact code "001" gives Nyukin_Status "1". Every other value gives
                     ' "2".
-                    If Reader.Item("Customer_nyukin") = "001" Then
+                    If BlankCheckValue(Reader.Item("Customer_nyukin"), TypeS.Str).ToString = "001" Then
                         sbuy.Nyukin_Status = "1"                                             'お客様先入金（直接入金）状態
                     Else
                         sbuy.Nyukin_Status = "2"                                             'お客様後入金（振込入金)状態
@@ -490,7 +490,7 @@ Public Class Cls_mailimport_def
         strSql = "SELECT * FROM m_syohin WHERE company_cd = '" & EscapeSql(compcd) & "' and syohin_cd = '998'"
         Ds = New DataSet
 
-        If MySqlSelect(strSql, Ds, True) = False Then Return False
+        If MySqlSelectTransaction(strSql, Ds, con, tx, True) = False Then Return False
         If Ds.Tables(0).Rows.Count <= 0 Then
             Dim sayaArray() As String = {}
             Dim sayaArray2() As String = {}
@@ -545,7 +545,7 @@ Public Class Cls_mailimport_def
         strSql = "SELECT * FROM m_syohin WHERE company_cd = '" & EscapeSql(compcd) & "' and syohin_cd = '9998'"
         Ds = New DataSet
 
-        If MySqlSelect(strSql, Ds, True) = False Then Return False
+        If MySqlSelectTransaction(strSql, Ds, con, tx, True) = False Then Return False
         If Ds.Tables(0).Rows.Count <= 0 Then
             Dim sayaArray() As String = {}
             Dim sayaArray2() As String = {}
@@ -698,8 +698,9 @@ Public Class Cls_mailimport_def
             End If
         End If
         ' This block compares against the same cust object that the sbuy block may already have
-        ' updated, and it appends to the same c_id text.
+        ' updated, and it starts its own c_id text.
         If Not sbuydet Is Nothing Then
+            c_id = ""
             If sbuydet.Customer_name <> cust.Cname Then
                 c_id = c_id & vbCrLf & "お客様名：" & cust.Cname
             End If

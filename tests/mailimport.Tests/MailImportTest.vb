@@ -94,6 +94,17 @@ Public Class MailImportTest
     End Sub
 
     <Fact>
+    Public Sub AnOrdererOnFileWithNoPaymentCodeIsFoundNotAddedAgain()
+        Db.Exec("DELETE FROM Customer WHERE company_cd = '001' AND Customer_name = N'山田 太郎'")
+        Db.Exec("INSERT INTO Customer (company_cd, Customer_id, Customer_name, Customer_tel, non_search_flg) VALUES ('001', 990001, N'山田 太郎', '03-1111-2222', '0')")
+        Send("ご注文", Order)
+        Using form = OpenImport()
+            Find(Of Button)(form, "cb_exe").PerformClick()
+        End Using
+        Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM Customer WHERE company_cd = '001' AND Customer_name = N'山田 太郎'")))
+    End Sub
+
+    <Fact>
     Public Sub AMailTheFilterCannotTurnIntoAnOrderIsKeptWithItsErrorAndReimportedWhenCorrected()
         Send("ご注文", Order.Replace("数量：3", "数量：三"))
         Dim orders = CInt(Db.Scalar("SELECT COUNT(*) FROM buy"))
