@@ -301,6 +301,7 @@ Public Class frm_kenbetu_syukei
             ' The width runs from the last tab's right edge to the control's right edge.
             gr.FillRectangle(br, rct.Right, rct.Top, tc.Width - rct.Right, rct.Height)
             gr.Dispose()
+            br.Dispose()
 
         End If
 
@@ -796,7 +797,12 @@ Public Class frm_kenbetu_syukei
 
         ' The chart is rebuilt from the active sheet's grid values, not from ds, so it follows
         ' what the grid shows.
+        Dim oldCtrls(pnl_graph.Controls.Count - 1) As Control
+        pnl_graph.Controls.CopyTo(oldCtrls, 0)
         pnl_graph.Controls.Clear()
+        For Each oldCtrl As Control In oldCtrls
+            oldCtrl.Dispose()
+        Next
 
         ' A new control is built on every redraw, so no curves or scale settings from the last
         ' chart carry over.
@@ -988,7 +994,7 @@ Public Class frm_kenbetu_syukei
                 bar.Bar.Fill = New Fill(c)
 
                 '5段階のパターン（塗り潰し）
-                bar.Bar.Fill.Type = FillType.GradientByZ
+                bar.Bar.Fill.Type = FillType.GradientByX
                 bar.Bar.Fill.RangeMin = 0
                 bar.Bar.Fill.RangeMax = 49
 
@@ -1040,9 +1046,9 @@ Public Class frm_kenbetu_syukei
                 Case 0
                     ' Pulls out the slice of the grid's active row, which the CellClick handlers
                     ' set before redrawing.
-                    p(fps_tiku.ActiveRowIndex).Displacement = 30
+                    If fps_tiku.ActiveRowIndex < p.Length Then p(fps_tiku.ActiveRowIndex).Displacement = 30
                 Case 1
-                    p(fps_ken.ActiveRowIndex).Displacement = 30
+                    If fps_ken.ActiveRowIndex < p.Length Then p(fps_ken.ActiveRowIndex).Displacement = 30
             End Select
 
             For Each myCurve As PieItem In p
