@@ -131,9 +131,9 @@ Public Class frm_zennen
             If rb_hassou.Checked Then
                 ' The comparison ranges are the same sdt/edt moved back one year, or two years in
                 ' the 前々年 blocks. DATEADD on 29 Feb into a non-leap year gives 28 Feb.
-                sqlbldr.AppendLine("	WHERE v_syohin_detail.hasou_dt between DateAdd(yy, -1, sdt) and DateAdd(yy, -1, edt) and")
+                sqlbldr.AppendLine("	WHERE v_syohin_detail.hasou_dt between DateAdd(yy, -1, sdt) and DateAdd(dd, -1, DateAdd(yy, -1, DateAdd(dd, 1, edt))) and")
             Else
-                sqlbldr.AppendLine("	WHERE v_syohin_detail.den_toroku_dt between DateAdd(yy, -1, sdt) and DateAdd(yy, -1, edt) and")
+                sqlbldr.AppendLine("	WHERE v_syohin_detail.den_toroku_dt between DateAdd(yy, -1, sdt) and DateAdd(dd, -1, DateAdd(yy, -1, DateAdd(dd, 1, edt))) and")
             End If
             sqlbldr.AppendLine("			v_syohin_detail.syohin_id1 in (" + syohin + ") and")
             sqlbldr.AppendLine("			v_syohin_detail.company_cd = '" + company + "' ")
@@ -149,11 +149,11 @@ Public Class frm_zennen
                 sqlbldr.AppendLine("			 v_syohin_detail.Denno = Buy.Denno  and  ")
                 sqlbldr.AppendLine("          v_syohin_detail.den_toroku_dt = Buy.den_toroku_dt  and")
                 sqlbldr.AppendLine("			 v_syohin_detail.company_cd = Buy.company_cd  and")
-                sqlbldr.AppendLine(" v_syohin_detail.hasou_dt  between DateAdd(yy, -1, sdt) and DateAdd(yy, -1, edt)  and")
+                sqlbldr.AppendLine(" v_syohin_detail.hasou_dt  between DateAdd(yy, -1, sdt) and DateAdd(dd, -1, DateAdd(yy, -1, DateAdd(dd, 1, edt)))  and")
                 sqlbldr.AppendLine("			v_syohin_detail.company_cd = '" + company + "' ) ")
                 sqlbldr.AppendLine("  ), 0) as zenenkensu,")
             Else
-                sqlbldr.AppendLine("	WHERE buy.den_toroku_dt between DateAdd(yy, -1, sdt) and DateAdd(yy, -1, edt) and")
+                sqlbldr.AppendLine("	WHERE buy.den_toroku_dt between DateAdd(yy, -1, sdt) and DateAdd(dd, -1, DateAdd(yy, -1, DateAdd(dd, 1, edt))) and")
                 sqlbldr.AppendLine(" Exists ( SELECT denno , den_toroku_dt,company_cd From v_syohin_detail  ")
                 sqlbldr.AppendLine("	WHERE v_syohin_detail.company_cd = buy.company_cd and ")
                 sqlbldr.AppendLine(" v_syohin_detail.denno = buy.denno and v_syohin_detail.den_toroku_dt = buy.den_toroku_dt and ")
@@ -168,9 +168,9 @@ Public Class frm_zennen
         sqlbldr.AppendLine("	isnull((SELECT  Sum(syohin_amount1) ")
         sqlbldr.AppendLine("		 FROM v_syohin_detail  ")
         If rb_hassou.Checked Then
-            sqlbldr.AppendLine("	WHERE v_syohin_detail.hasou_dt between DateAdd(yy, -1, sdt) and DateAdd(yy, -1, edt) and")
+            sqlbldr.AppendLine("	WHERE v_syohin_detail.hasou_dt between DateAdd(yy, -1, sdt) and DateAdd(dd, -1, DateAdd(yy, -1, DateAdd(dd, 1, edt))) and")
         Else
-            sqlbldr.AppendLine("	WHERE v_syohin_detail.den_toroku_dt between DateAdd(yy, -1, sdt) and DateAdd(yy, -1, edt) and")
+            sqlbldr.AppendLine("	WHERE v_syohin_detail.den_toroku_dt between DateAdd(yy, -1, sdt) and DateAdd(dd, -1, DateAdd(yy, -1, DateAdd(dd, 1, edt))) and")
         End If
         sqlbldr.AppendLine("			v_syohin_detail.syohin_id1 in (" + syohin + ") and")
         sqlbldr.AppendLine("			v_syohin_detail.company_cd = '" + company + "' ")
@@ -178,9 +178,9 @@ Public Class frm_zennen
         sqlbldr.AppendLine("	isnull((SELECT  Sum(syohin_su1) ")
         sqlbldr.AppendLine("		 FROM v_syohin_detail  ")
         If rb_hassou.Checked Then
-            sqlbldr.AppendLine("	WHERE v_syohin_detail.hasou_dt between DateAdd(yy, -1, sdt) and DateAdd(yy, -1, edt) and")
+            sqlbldr.AppendLine("	WHERE v_syohin_detail.hasou_dt between DateAdd(yy, -1, sdt) and DateAdd(dd, -1, DateAdd(yy, -1, DateAdd(dd, 1, edt))) and")
         Else
-            sqlbldr.AppendLine("	WHERE v_syohin_detail.den_toroku_dt between DateAdd(yy, -1, sdt) and DateAdd(yy, -1, edt) and")
+            sqlbldr.AppendLine("	WHERE v_syohin_detail.den_toroku_dt between DateAdd(yy, -1, sdt) and DateAdd(dd, -1, DateAdd(yy, -1, DateAdd(dd, 1, edt))) and")
         End If
         sqlbldr.AppendLine("			v_syohin_detail.syohin_id1 in (" + syohin + ") and")
         sqlbldr.AppendLine("			v_syohin_detail.company_cd = '" + company + "' ")
@@ -190,9 +190,9 @@ Public Class frm_zennen
             sqlbldr.AppendLine("  isnull((SELECT Count( v_syohin_detail.Customer_id)   ")
             sqlbldr.AppendLine("	 FROM v_syohin_detail")
             If rb_hassou.Checked Then
-                sqlbldr.AppendLine("	WHERE v_syohin_detail.hasou_dt between DateAdd(yy, -2, sdt) and DateAdd(yy, -2, edt) and")
+                sqlbldr.AppendLine("	WHERE v_syohin_detail.hasou_dt between DateAdd(yy, -2, sdt) and DateAdd(dd, -1, DateAdd(yy, -2, DateAdd(dd, 1, edt))) and")
             Else
-                sqlbldr.AppendLine("	WHERE v_syohin_detail.den_toroku_dt between DateAdd(yy, -2, sdt) and DateAdd(yy, -2, edt) and")
+                sqlbldr.AppendLine("	WHERE v_syohin_detail.den_toroku_dt between DateAdd(yy, -2, sdt) and DateAdd(dd, -1, DateAdd(yy, -2, DateAdd(dd, 1, edt))) and")
             End If
             sqlbldr.AppendLine("			v_syohin_detail.syohin_id1 in (" + syohin + ") and")
             sqlbldr.AppendLine("			v_syohin_detail.company_cd = '" + company + "' ")
@@ -208,11 +208,11 @@ Public Class frm_zennen
                 sqlbldr.AppendLine("			 v_syohin_detail.Denno = Buy.Denno  and  ")
                 sqlbldr.AppendLine("          v_syohin_detail.den_toroku_dt = Buy.den_toroku_dt  and")
                 sqlbldr.AppendLine("			 v_syohin_detail.company_cd = Buy.company_cd  and")
-                sqlbldr.AppendLine(" v_syohin_detail.hasou_dt between DateAdd(yy, -2, sdt) and DateAdd(yy, -2, edt)  and")
+                sqlbldr.AppendLine(" v_syohin_detail.hasou_dt between DateAdd(yy, -2, sdt) and DateAdd(dd, -1, DateAdd(yy, -2, DateAdd(dd, 1, edt)))  and")
                 sqlbldr.AppendLine("			v_syohin_detail.company_cd = '" + company + "' ) ")
                 sqlbldr.AppendLine("  ), 0) as zenzenenkensu,")
             Else
-                sqlbldr.AppendLine("	WHERE buy.den_toroku_dt between DateAdd(yy, -2, sdt) and DateAdd(yy, -2, edt) and")
+                sqlbldr.AppendLine("	WHERE buy.den_toroku_dt between DateAdd(yy, -2, sdt) and DateAdd(dd, -1, DateAdd(yy, -2, DateAdd(dd, 1, edt))) and")
                 sqlbldr.AppendLine(" Exists ( SELECT denno , den_toroku_dt,company_cd From v_syohin_detail  ")
                 sqlbldr.AppendLine("	WHERE v_syohin_detail.company_cd = buy.company_cd and ")
                 sqlbldr.AppendLine(" v_syohin_detail.denno = buy.denno and v_syohin_detail.den_toroku_dt = buy.den_toroku_dt and ")
@@ -227,9 +227,9 @@ Public Class frm_zennen
         sqlbldr.AppendLine("	isnull((SELECT  Sum(syohin_amount1)")
         sqlbldr.AppendLine("		 FROM v_syohin_detail  ")
         If rb_hassou.Checked Then
-            sqlbldr.AppendLine("	WHERE v_syohin_detail.hasou_dt between DateAdd(yy, -2, sdt) and DateAdd(yy, -2, edt) and")
+            sqlbldr.AppendLine("	WHERE v_syohin_detail.hasou_dt between DateAdd(yy, -2, sdt) and DateAdd(dd, -1, DateAdd(yy, -2, DateAdd(dd, 1, edt))) and")
         Else
-            sqlbldr.AppendLine("	WHERE v_syohin_detail.den_toroku_dt between DateAdd(yy, -2, sdt) and DateAdd(yy, -2, edt) and")
+            sqlbldr.AppendLine("	WHERE v_syohin_detail.den_toroku_dt between DateAdd(yy, -2, sdt) and DateAdd(dd, -1, DateAdd(yy, -2, DateAdd(dd, 1, edt))) and")
         End If
         sqlbldr.AppendLine("			v_syohin_detail.syohin_id1 in (" + syohin + ") and")
         sqlbldr.AppendLine("			v_syohin_detail.company_cd = '" + company + "' ")
@@ -237,9 +237,9 @@ Public Class frm_zennen
         sqlbldr.AppendLine("	isnull((SELECT  Sum(syohin_su1)")
         sqlbldr.AppendLine("		 FROM v_syohin_detail  ")
         If rb_hassou.Checked Then
-            sqlbldr.AppendLine("	WHERE v_syohin_detail.hasou_dt between DateAdd(yy, -2, sdt) and DateAdd(yy, -2, edt) and")
+            sqlbldr.AppendLine("	WHERE v_syohin_detail.hasou_dt between DateAdd(yy, -2, sdt) and DateAdd(dd, -1, DateAdd(yy, -2, DateAdd(dd, 1, edt))) and")
         Else
-            sqlbldr.AppendLine("	WHERE v_syohin_detail.den_toroku_dt between DateAdd(yy, -2, sdt) and DateAdd(yy, -2, edt) and")
+            sqlbldr.AppendLine("	WHERE v_syohin_detail.den_toroku_dt between DateAdd(yy, -2, sdt) and DateAdd(dd, -1, DateAdd(yy, -2, DateAdd(dd, 1, edt))) and")
         End If
         sqlbldr.AppendLine("			v_syohin_detail.syohin_id1 in (" + syohin + ") and")
         sqlbldr.AppendLine("			v_syohin_detail.company_cd = '" + company + "' ")
@@ -493,10 +493,12 @@ Public Class frm_zennen
         ' always follows the latest query attempt.
         ds = New DataSet
         If cmn.modMSSSql.MySqlSelect(sqlbldr.ToString, ds, True) = False Then
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
         ' When nothing comes back, the grid is not cleared and keeps showing the earlier result.
         If ds.Tables(0).Rows.Count <= 0 Then
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
         ' The active cell is moved to the top before RowCount is set to 0, which removes every row
@@ -638,6 +640,9 @@ Public Class frm_zennen
         If ib_hi = False Then
             ' The month to drill into is taken from the hidden sdt in column 10 of the clicked
             ' row. ue_CreatHiBetu passes it to dbo.getTuki.
+            If fps_list.Cells(e.Row, 10).Value Is Nothing OrElse IsDBNull(fps_list.Cells(e.Row, 10).Value) Then
+                Exit Sub
+            End If
             idt_selectDate = CType(fps_list.Cells(e.Row, 10).Value, Date)
             cb_back.Visible = True
             cb_search.Visible = False

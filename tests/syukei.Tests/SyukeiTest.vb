@@ -49,6 +49,23 @@ Public Class SyukeiTest
     End Sub
 
     <Fact>
+    Public Sub ZennenCountsLastYearsLeapDayInFebruary()
+        Company("958")
+        Order("958", 1, New Date(2024, 2, 29), 1, 1000, "東京都")
+
+        Using form As New syukei.frm_zennen
+            form.SetValue(Gloval("958"))
+            form.Show()
+            Find(Of ListBox)(form, "lb_syohin").SelectedIndex = 0
+            Find(Of TextBox)(form, "txt_nen").Text = "2025"
+            Find(Of Button)(form, "cb_search").PerformClick()
+            Dim sheet = DirectCast(Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list").Sheets(0), FarPoint.Win.Spread.SheetView)
+            Assert.Equal("2月", CStr(sheet.Cells(1, 0).Value))
+            Assert.Equal(1000, CInt(sheet.Cells(1, 6).Value))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub KenbetuCountsTheOrdersOfEachPrefecture()
         Company("952")
         ' Other programs' tests may have added some prefectures already.
