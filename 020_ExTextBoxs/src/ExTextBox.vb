@@ -450,7 +450,7 @@ Public Class ExTextBox
     Private _OriginalBackColor As System.Drawing.Color = System.Drawing.Color.White
     Public Property OriginalText() As String
         Get
-            Return Me.Text
+            Return Me._OriginalText
         End Get
         Set(ByVal Value As String)
             Me._OriginalText = Value
