@@ -103,7 +103,7 @@ Module Mod_Cmn
             Case EnumAvailableType.UserDefine
             Case EnumAvailableType.FullChar
                 ' FullChar returns before the filter loop, so nPerm is never consulted.
-                Return StrConv(nText, VbStrConv.Wide).Replace("\", CStr(&HFFE5))
+                Return StrConv(nText, VbStrConv.Wide).Replace("\", CStr(ChrW(&HFFE5)))
             Case Else
                 ' Hiragana becomes katakana first, then everything is narrowed, so "１２" becomes
                 ' "12" and can match the half-width lists.
@@ -171,7 +171,7 @@ Module Mod_Cmn
                 If nValue = 0 Then
                     Return ""
 
-                ElseIf StrComp(nFormat(0), ".") = 0 Then
+                ElseIf StrComp(Strings.Left(nFormat, 1), ".") = 0 Then
                     Return nValue.ToString(".######")
 
                 End If
