@@ -131,7 +131,7 @@ Public Module mod_den
         sql = sql & "        ( m_syohin.company_cd = m_hinsyu.company_cd ) and  "
         sql = sql & "        ( ( m_syohin.syohin_cd = '" & SqlStr(syohin.syocd) & "' ) AND"
         sql = sql & "			( m_syohin.company_cd = '" & SqlStr(compcd) & "'))   "
-        If MySqlSelect(sql, ds, True) = False Then Return "NG"
+        If MySqlSelect(sql, ds, True) = False Then objDenPrint.Dispose() : Return "NG"
         If ds.Tables(0).Rows.Count = 0 Then
             hin_bun1 = ""
         End If
@@ -145,7 +145,7 @@ Public Module mod_den
         sql = sql & "        ( m_syohin.company_cd = m_hinsyu.company_cd ) and  "
         sql = sql & "        ( ( m_syohin.syohin_cd = '" & SqlStr(syohin.syocd2) & "' ) AND"
         sql = sql & "			( m_syohin.company_cd = '" & SqlStr(compcd) & "'))   "
-        If MySqlSelect(sql, ds, True) = False Then Return "NG"
+        If MySqlSelect(sql, ds, True) = False Then objDenPrint.Dispose() : Return "NG"
         If ds.Tables(0).Rows.Count = 0 Then
             hin_bun2 = ""
         End If
@@ -159,7 +159,7 @@ Public Module mod_den
         sql = sql & "        ( m_syohin.company_cd = m_hinsyu.company_cd ) and  "
         sql = sql & "        ( ( m_syohin.syohin_cd = '" & SqlStr(syohin.syocd3) & "' ) AND"
         sql = sql & "			( m_syohin.company_cd = '" & SqlStr(compcd) & "'))   "
-        If MySqlSelect(sql, ds, True) = False Then Return "NG"
+        If MySqlSelect(sql, ds, True) = False Then objDenPrint.Dispose() : Return "NG"
         If ds.Tables(0).Rows.Count = 0 Then
             hin_bun3 = ""
         End If
@@ -181,7 +181,7 @@ Public Module mod_den
 
         Dim dentype_no As Decimal = dentype
         sql = " SELECT left_margin, top_margin, papersizeno, default_printer,prtname  FROM dentype  WHERE company_cd = '" & SqlStr(compcd) & "'and dentype = '" & SqlStr(dentype) & "'"
-        If MySqlSelect(sql, ds, True) = False Then Return "NG"
+        If MySqlSelect(sql, ds, True) = False Then objDenPrint.Dispose() : Return "NG"
         If ds.Tables(0).Rows.Count = 0 Then
             MessageBox.Show("該当の送り状が見つかりません。")
             objDenPrint.Dispose()
@@ -254,12 +254,12 @@ Public Module mod_den
         If company.company_fax <> Nothing Then ComFax = company.company_fax Else ComFax = ""
         If company.company_bankaccount_name <> Nothing Then bkname = company.company_bankaccount_name Else bkname = ""
         If company.company_yubinaccount_no <> Nothing Then bk = company.company_yubinaccount_no Else bk = "             "
-        If company.company_yubinaccount_no <> Nothing Then ykname = company.company_yubinaccount_no2 Else ykname = "              "
+        If company.company_yubinaccount_no2 <> Nothing Then ykname = company.company_yubinaccount_no2 Else ykname = "              "
         If company.lcd <> Nothing Then syohin.lcd = company.lcd Else syohin.lcd = ""
         If company.rcd <> Nothing Then syohin.rcd = company.rcd Else syohin.rcd = ""
         If company.ypri_tori1 <> Nothing Then Betsumei1 = company.ypri_tori1 Else Betsumei1 = ""
         If company.ypri_tori2 <> Nothing Then Betsumei2 = company.ypri_tori2 Else Betsumei2 = ""
-        If company.ypri_tori1 <> Nothing Then Betsumei3 = company.ypri_tori3 Else Betsumei3 = ""
+        If company.ypri_tori3 <> Nothing Then Betsumei3 = company.ypri_tori3 Else Betsumei3 = ""
 
         If company.bank_yutyo_kbn <> Nothing Then bank_yutyo_kbn = company.bank_yutyo_kbn Else bank_yutyo_kbn = ""
         If company.yubinaccount_no <> Nothing Then yubinaccount_no = company.yubinaccount_no Else yubinaccount_no = ""
@@ -530,7 +530,7 @@ Public Module mod_den
                     Catch ex As Exception
                         tx.Rollback()
                         prn_rtn = ex.Message
-                        Return False
+                        Return prn_rtn
                     Finally
                         If id_hassei_flg = False Then
                             If con.State = ConnectionState.Open Then con.Close()
@@ -684,7 +684,7 @@ Public Module mod_den
                     Catch ex As Exception
                         tx.Rollback()
                         prn_rtn = ex.Message
-                        Return False
+                        Return prn_rtn
                     Finally
                         If id_hassei_flg = False Then
                             If con.State = ConnectionState.Open Then con.Close()
@@ -866,7 +866,7 @@ Public Module mod_den
                     Catch ex As Exception
                         tx.Rollback()
                         prn_rtn = ex.Message
-                        Return False
+                        Return prn_rtn
                     Finally
                         If id_hassei_flg = False Then
                             If con.State = ConnectionState.Open Then con.Close()
@@ -1026,7 +1026,7 @@ Public Module mod_den
                     Catch ex As Exception
                         tx.Rollback()
                         prn_rtn = ex.Message
-                        Return False
+                        Return prn_rtn
                     Finally
                         If id_hassei_flg = False Then
                             If con.State = ConnectionState.Open Then con.Close()
@@ -1196,7 +1196,7 @@ Public Module mod_den
                     Catch ex As Exception
                         tx.Rollback()
                         prn_rtn = ex.Message
-                        Return False
+                        Return prn_rtn
                     Finally
                         If id_hassei_flg = False Then
                             If con.State = ConnectionState.Open Then con.Close()
@@ -1328,7 +1328,7 @@ Public Module mod_den
                         Catch ex As Exception
                             tx.Rollback()
                             prn_rtn = ex.Message
-                            Return False
+                            Return prn_rtn
                         Finally
                             If id_hassei_flg = False Then
                                 If con.State = ConnectionState.Open Then con.Close()
@@ -1495,7 +1495,7 @@ Public Module mod_den
                         Catch ex As Exception
                             tx.Rollback()
                             prn_rtn = ex.Message
-                            Return False
+                            Return prn_rtn
                         Finally
                             If id_hassei_flg = False Then
                                 If con.State = ConnectionState.Open Then con.Close()
@@ -1636,7 +1636,7 @@ Public Module mod_den
                         Catch ex As Exception
                             tx.Rollback()
                             prn_rtn = ex.Message
-                            Return False
+                            Return prn_rtn
                         Finally
                             If id_hassei_flg = False Then
                                 If con.State = ConnectionState.Open Then con.Close()
