@@ -79,7 +79,10 @@ Public Class Form1
         End Try
 
         '再検索
-        ue_query()
+        If chb_simei.Checked Or chb_kana.Checked Or chb_company.Checked Or chb_ken.Checked Or _
+                chb_keitai.Checked Or chb_tel.Checked Or chb_add1.Checked Or chb_add2.Checked Then
+            ue_query()
+        End If
 
     End Sub
 
