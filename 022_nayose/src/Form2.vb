@@ -38,6 +38,8 @@ Public Class Form2
                     MessageBox.Show("お客様番号:" + row.Cells(2).Value + "の名寄せ先が指定されていません.")
                     Exit Sub
                 End If
+                ' The group's target row is never merged into itself or deleted.
+                If row.Cells(1).Value = row.Cells(2).Value Then Continue For
                 i = i + 1
                 ReDim Preserve strCust_noto(i)
                 ReDim Preserve strCust_saki(i)
