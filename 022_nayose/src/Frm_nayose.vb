@@ -65,7 +65,7 @@ Public Class Frm_nayose
                 ' The unqualified column belongs to the inner customer row and O. to the outer
                 ' row, so each outer row is matched against rows sharing all ticked values. A NULL
                 ' never compares equal, so rows with NULL in a ticked field are never reported.
-                wk_where(wk_cur) = aryField(pin_int) & "=O." & aryField(pin_int)
+                wk_where(wk_cur) = aryField(pin_int) & "=O." & Replace(aryField(pin_int), " + ", " + O.")
                 ReDim Preserve wk_g(wk_cur)
                 wk_g(wk_cur) = aryField(pin_int)
             End If
@@ -146,7 +146,7 @@ Public Class Frm_nayose
             If aryCheck(pin_int) Then
                 wk_cur += 1
                 ReDim Preserve wk_where(wk_cur)
-                wk_where(wk_cur) = aryField(pin_int) & "=O." & aryField(pin_int)
+                wk_where(wk_cur) = aryField(pin_int) & "=O." & Replace(aryField(pin_int), " + ", " + O.")
                 ReDim Preserve wk_g(wk_cur)
                 wk_g(wk_cur) = aryField(pin_int)
                 ReDim Preserve wk_g2(wk_cur)

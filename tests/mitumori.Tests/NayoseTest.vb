@@ -23,6 +23,24 @@ Public Class NayoseTest
     End Sub
 
     <Fact>
+    Public Sub DuplicatesAreFoundByTheJoinedAddress()
+        For Each c In {(1, "東京都", "千代田区1-1"), (2, "東京都千代田区", "1-1"), (3, "大阪府", "大阪市1-1")}
+            Db.Exec("INSERT INTO Customer (company_cd, Customer_id, Customer_name, Customer_add1, Customer_add2, Customer_add3) VALUES ('791', @p0, N'客', @p1, @p2, '')", c.Item1, c.Item2, c.Item3)
+        Next
+        Dim glovals As Object = New cls.Cls_GlovalValiable With {.gs_company = "791"}
+        Using frm As New nayose.Frm_nayose
+            frm.SetValue(glovals)
+            frm.Show()
+            Application.DoEvents()
+            DirectCast(frm.Controls.Find("chk_addjoin", True)(0), CheckBox).Checked = True
+            DirectCast(frm.Controls.Find("btnSearch", True)(0), Button).PerformClick()
+            Dim grid = DirectCast(frm.Controls.Find("FpSpread1", True)(0), FarPoint.Win.Spread.FpSpread)
+            Assert.Equal(1, grid.ActiveSheet.RowCount)
+            Assert.Equal("2", grid.ActiveSheet.Cells(0, 12).Value.ToString)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub GroupIsMergedWithItsOrdersMoved()
         For Each c In {(1, "0311112222"), (2, "0311113333")}
             Db.Exec("INSERT INTO Customer (company_cd, Customer_id, Customer_name, Customer_kana, Customer_tel, send_flg) VALUES ('862', @p0, N'鈴木一郎', N'ｽｽﾞｷｲﾁﾛｳ', @p1, '1')", c.Item1, c.Item2)
