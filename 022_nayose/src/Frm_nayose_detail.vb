@@ -221,6 +221,7 @@ Public Class Frm_nayose_detail
         If as_priority_str <> "" Then
             Uct_cust_main1.Txt_Set_priority_comment(as_priority_str)
         End If
+        flag.Dispose()
     End Sub
 
     Private Sub cb_exe_Click(sender As Object, e As EventArgs) Handles cb_exe.Click
@@ -508,6 +509,7 @@ Public Class Frm_nayose_detail
         Catch ex As Exception
             oTransaction.Rollback()
             MessageBox.Show("処理に失敗しました。" & vbCrLf & ex.Message & vbCrLf & sql)
+            Exit Sub
         Finally
             If conNayose.State = ConnectionState.Open Then
                 conNayose.Close()
