@@ -53,7 +53,7 @@ Public Class frm_hassou
         '選択されているタブを表示する為に表示色を条件によって操作する。  
         Dim txtBrush As Brush
         Dim bgBrush As Brush
-        If (e.State = DrawItemState.Selected) Then
+        If ((e.State And DrawItemState.Selected) = DrawItemState.Selected) Then
             txtBrush = Brushes.White
             bgBrush = Brushes.RoyalBlue
         Else
@@ -71,6 +71,7 @@ Public Class frm_hassou
         Dim txtRect As RectangleF = New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         'DrawString メソッドで文字列を描画する。
         e.Graphics.DrawString(tabName, e.Font, txtBrush, txtRect, sf)
+        sf.Dispose()
 
         Dim gra As Graphics = e.Graphics
         '最後の処理。（タブコントロール右側の余分な部分をコントロールの背景色で塗りつぶす）
@@ -82,6 +83,7 @@ Public Class frm_hassou
             gra = Graphics.FromHwnd(tc.Handle)
             gra.FillRectangle(br, tabRect.Right, tabRect.Top, (tc.Width - tabRect.Right), tabRect.Height)
             gra.Dispose()
+            br.Dispose()
         End If
     End Sub
     '戻るボタンを押した時の処理
@@ -125,7 +127,7 @@ Public Class frm_hassou
             'データのある最終行でEnter入力された場合は行追加してカーソル移動
             If lr = fps_list2.RowCount - 1 And lr2 = 0 Then
                 'データがある場合のみ
-                If Not (fps_list2.Cells(lr, 0).Value Is Nothing AndAlso Not fps_list2.Cells(lr, 0).Value <> "") Then
+                If Not (fps_list2.Cells(lr, 0).Value Is Nothing OrElse Not fps_list2.Cells(lr, 0).Value <> "") Then
                     ue_update_hassou(lr)
                     ue_detail_add()
                     lr = lr + 1
@@ -141,6 +143,7 @@ Public Class frm_hassou
             Else
                 'アクティブセルの列を設定します。              
                 lr2 = lr2 + 1
+                If lr2 >= fps_list2.ColumnCount Then lr2 = 0
             End If
 
             fps_list2.SetActiveCell(lr, lr2)   'アクティブセルの行と列を設定します。  
