@@ -62,7 +62,7 @@ Public Class frm_hassou_kaijo
         Dim sf As System.Drawing.StringFormat
 
         '選択されている場合
-        If e.State = DrawItemState.Selected Then
+        If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
 
             t_brush = Brushes.White
             b_brush = Brushes.RoyalBlue
@@ -84,6 +84,7 @@ Public Class frm_hassou_kaijo
 
         'タブの項目名描画
         e.Graphics.DrawString(tabname, e.Font, t_brush, New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height), sf)
+        sf.Dispose()
 
         'すべてのタブ領域の描画の下地塗りを実施
         g = e.Graphics
@@ -108,6 +109,7 @@ Public Class frm_hassou_kaijo
 
             '後始末
             g.Dispose()
+            b.Dispose()
         End If
 
     End Sub
@@ -176,7 +178,7 @@ Public Class frm_hassou_kaijo
                 If (MyRow = fps_list2.RowCount - 1) And MyCol = 0 Then
 
                     '新しい行を追加
-                    If fps_list2.Cells(MyRow, 0).Value IsNot Nothing = True OrElse _
+                    If fps_list2.Cells(MyRow, 0).Value IsNot Nothing = True AndAlso _
                              fps_list2.Cells(MyRow, 0).Value <> "" Then
 
                         ue_update_hassou(MyRow)
@@ -203,6 +205,7 @@ Public Class frm_hassou_kaijo
 
                     '次の列に移動
                     MyCol = MyCol + 1
+                    If MyCol >= fps_list2.ColumnCount Then MyCol = 0
 
                 End If
 

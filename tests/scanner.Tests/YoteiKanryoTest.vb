@@ -184,4 +184,35 @@ Public Class YoteiKanryoTest
         Assert.NotNull(Printed.PdfSince(started))
     End Sub
 
+    ''' <summary>Enter in the last row of the release screens, on its number cell holding an emptied text, or on a result column.</summary>
+    Private Shared Function EnterIn(Of T As {Form, New})(col As Integer, text As String) As String
+        Using form As New T
+            form.WindowState = FormWindowState.Maximized
+            form.Show()
+            Application.DoEvents()
+            Dim grid = Find(Of FpSpread)(form, "fp_list2")
+            Dim sheet = grid.ActiveSheet
+            Dim rows = sheet.RowCount
+            sheet.Cells(rows - 1, 0).Value = text
+            sheet.SetActiveCell(rows - 1, col)
+            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+                Invoke(grid, {New KeyEventArgs(Keys.Enter)})
+            Application.DoEvents()
+            Return sheet.RowCount - rows & "," & sheet.ActiveColumnIndex & "," & sheet.Cells(rows - 1, 1).Text
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub EmptiedNumberIsNotLookedUpAndAddsNoRow()
+        messages = Dialogs.CollectMessages()
+        Assert.Equal("0,0,", EnterIn(Of YoteiKanryo.frm_hassou)(0, ""))
+        Assert.Equal("0,0,", EnterIn(Of YoteiKanryo.frm_hassou_kaijo)(0, ""))
+    End Sub
+
+    <Fact>
+    Public Sub EnterOnAResultColumnGoesBackToTheNumberColumn()
+        messages = Dialogs.CollectMessages()
+        Assert.Equal("0,0,", EnterIn(Of YoteiKanryo.frm_hassou_kaijo)(3, "241000000009"))
+    End Sub
+
 End Class
