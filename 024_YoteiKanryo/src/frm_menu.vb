@@ -35,6 +35,7 @@ Public Class frm_menu
             zaiko.list_name = "suryo"
             zaiko.w_title = "発送数確認リスト"
             zaiko.ShowDialog()
+            zaiko.Dispose()
 
         Catch oExcept As Exception
             MessageBox.Show(oExcept.Message)
