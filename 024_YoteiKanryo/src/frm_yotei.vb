@@ -64,7 +64,7 @@ Public Class frm_yotei
         '選択されているタブか調べ、色とフォントを決定する
         Dim backBrush As System.Drawing.Brush
         Dim foreBrush As System.Drawing.Brush
-        If e.State = DrawItemState.Selected Then
+        If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
             foreBrush = Brushes.White
             backBrush = Brushes.RoyalBlue
         Else
@@ -90,6 +90,7 @@ Public Class frm_yotei
 
         '文字列を描画
         e.Graphics.DrawString(title, e.Font, foreBrush, rectText, sf)
+        sf.Dispose()
 
         'TabControlの残りの部分を塗りつぶす
         Dim g As Graphics = e.Graphics
@@ -101,6 +102,7 @@ Public Class frm_yotei
             g = System.Drawing.Graphics.FromHwnd(tabCtrl.Handle)
             g.FillRectangle(paintBrush, tabRect.Right, tabRect.Top, tabCtrl.Width - tabRect.Right, tabRect.Height)
             g.Dispose()
+            paintBrush.Dispose()
         End If
     End Sub
 
@@ -159,6 +161,7 @@ Public Class frm_yotei
                     ir_columnIndex = 0
                 Else
                     ir_columnIndex += 1
+                    If ir_columnIndex >= fps_list2.ColumnCount Then ir_columnIndex = 0
                 End If
                 fps_list2.SetActiveCell(ir_rowIndex, ir_columnIndex)
                 If fps_list2.Cells.Get(ir_rowIndex, ir_columnIndex).Locked = True Then
