@@ -48,7 +48,7 @@ Public Class frm_yotei_kaijo
         'タブの背景色とタブの文字色を代入
         Dim DarkBrush As Brush
         Dim CharBrush As Brush
-        If e.State = DrawItemState.Selected Then
+        If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
             'アクティブになっているタブのとき
             CharBrush = Brushes.White
             DarkBrush = Brushes.RoyalBlue
@@ -72,6 +72,7 @@ Public Class frm_yotei_kaijo
         e.Bounds.Height)
         'タブのテキストを描画
         e.Graphics.DrawString(TName, e.Font, CharBrush, r, sf)
+        sf.Dispose()
 
         'タブページコントロール自体の背景色を設定する
         Dim g As Graphics = e.Graphics
@@ -84,9 +85,10 @@ Public Class frm_yotei_kaijo
             g = Graphics.FromHwnd(TC.Handle)
             g.FillRectangle(BackBrush, TR.Right, TR.Top, _
             TC.Width - TR.Right, TR.Height)
-            ' Only this Graphics was created here, so only it is disposed. e.Graphics belongs to
+            ' Only this Graphics and the brush were created here, so only they are disposed. e.Graphics belongs to
             ' the event.
             g.Dispose()
+            BackBrush.Dispose()
         End If
 
     End Sub
@@ -140,6 +142,7 @@ Public Class frm_yotei_kaijo
                         lin_ActiveCol = 0
                     Else
                         lin_ActiveCol += 1
+                        If lin_ActiveCol >= fps_list2.ColumnCount Then lin_ActiveCol = 0
                     End If
                 End If
                 Me.fps_list2.SetActiveCell(lvl_ActiveRow, lin_ActiveCol)
