@@ -460,7 +460,7 @@ Partial Public Class cls_update
         sql = sql & "RETURNS  numeric(15) AS  " & vbCrLf
         sql = sql & "BEGIN" & vbCrLf
         sql = sql & "" & vbCrLf
-        sql = sql & "DECLARE @kingaku numeric(10)" & vbCrLf
+        sql = sql & "DECLARE @kingaku numeric(15)" & vbCrLf
         sql = sql & "" & vbCrLf
         sql = sql & "if @hasukbn is null" & vbCrLf
         sql = sql & "set @hasukbn = '0'" & vbCrLf
