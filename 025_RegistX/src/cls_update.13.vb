@@ -263,7 +263,7 @@ Partial Public Class cls_update
         strsql += "                                  todokesaki.Customer_fax AS todokesaki_fax, todokesaki.Customer_email AS todokesaki_email, todokesaki.Customer_name2 AS todokesaki_name2, " & vbCrLf
         ' Here '1' shows as not allowed. For period_yobi further down, '1' shows as allowed. Every
         ' other value, NULL included, falls to the ELSE label.
-        strsql += "                                  dbo.t_reservation.haitatsu_kibo_jikan, dbo.m_kibojikan.jikan_name, CASE dbo.t_reservation.yobi1 WHEN '1' THEN '不可' ELSE '可' END AS yobi_getu, " & vbCrLf
+        strsql += "                                  dbo.t_reservation.haitatsu_kibo_jikan, m_kibojikan.jikan_name, CASE dbo.t_reservation.yobi1 WHEN '1' THEN '不可' ELSE '可' END AS yobi_getu, " & vbCrLf
         strsql += "                                  CASE dbo.t_reservation.yobi2 WHEN '1' THEN '不可' ELSE '可' END AS yobi_ka, " & vbCrLf
         strsql += "                                  CASE dbo.t_reservation.yobi3 WHEN '1' THEN '不可' ELSE '可' END AS yobi_sui, " & vbCrLf
         strsql += "                                  CASE dbo.t_reservation.yobi4 WHEN '1' THEN '不可' ELSE '可' END AS yobi_moku, " & vbCrLf
@@ -328,18 +328,18 @@ Partial Public Class cls_update
         strsql += "                                  dbo.t_reservation.irai_id = irainusi.Customer_id LEFT OUTER JOIN" & vbCrLf
         strsql += "                                  dbo.Customer AS todokesaki ON dbo.t_reservation.company_cd = todokesaki.company_cd AND " & vbCrLf
         strsql += "                                  dbo.t_reservation.todoke_id = todokesaki.Customer_id LEFT OUTER JOIN" & vbCrLf
-        strsql += "                                  dbo.m_kibojikan ON dbo.t_reservation.company_cd = dbo.m_kibojikan.company_cd AND " & vbCrLf
-        strsql += "                                  dbo.t_reservation.haitatsu_kibo_jikan = dbo.m_kibojikan.kibo_jikan LEFT OUTER JOIN" & vbCrLf
+        strsql += "                                  (SELECT company_cd, kibo_jikan, MIN(jikan_name) AS jikan_name FROM dbo.m_kibojikan GROUP BY company_cd, kibo_jikan) AS m_kibojikan ON dbo.t_reservation.company_cd = m_kibojikan.company_cd AND " & vbCrLf
+        strsql += "                                  dbo.t_reservation.haitatsu_kibo_jikan = m_kibojikan.kibo_jikan LEFT OUTER JOIN" & vbCrLf
         strsql += "                                  dbo.m_noshi ON dbo.t_reservation.noshi_cd = dbo.m_noshi.noshi_cd AND dbo.t_reservation.company_cd = dbo.m_noshi.company_cd LEFT OUTER JOIN" & vbCrLf
         strsql += "                                  dbo.Nyukin ON dbo.Nyukin.nyukin_cd = dbo.t_reservation.nyukin_cd AND dbo.Nyukin.company_cd = dbo.t_reservation.company_cd left outer join" & vbCrLf
-        ' The DenType join is an outer join, but the m_gyosya join that follows is an inner join.
-        ' A reservation appears in this view only when its DenType row has a gyosya_cd with a
+        ' The DenType join and the m_gyosya join that follows are both outer joins.
+        ' A reservation stays in this view even when it has no DenType row or no
         ' matching m_gyosya row.
-        strsql += " dbo.DenType ON dbo.t_reservation.company_cd = dbo.DenType.company_cd AND dbo.t_reservation.dentype = dbo.DenType.dentype INNER JOIN" & vbCrLf
+        strsql += " dbo.DenType ON dbo.t_reservation.company_cd = dbo.DenType.company_cd AND dbo.t_reservation.dentype = dbo.DenType.dentype LEFT OUTER JOIN" & vbCrLf
         strsql += "                                  dbo.m_gyosya ON dbo.DenType.gyosya_cd = dbo.m_gyosya.gyosya_cd"
         cmn.modMSSSql.MySqlInsertNonErr(strsql)
 
-        strsql = "Update [t_mail_hinagata] Set [honbun] = replace('ゴールデンウィーク送付','祝日期間中送付'),  [replace_char]=replace('ゴールデンウィーク送付','【祝日期間中送付】') "
+        strsql = "Update [t_mail_hinagata] Set [honbun] = replace([honbun],'ゴールデンウィーク送付','祝日期間中送付') "
         cmn.modMSSSql.MySqlInsertNonErr(strsql)
 
         ' These four columns are added together or not at all. The ALTER COLUMN statements that

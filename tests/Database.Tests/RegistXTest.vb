@@ -141,4 +141,27 @@ Public Class RegistXTest
         IO.File.Delete(file)
     End Sub
 
+    <Fact>
+    Public Sub ReservationViewListsAReservationOnceWithOrWithoutItsSlipType()
+        ' The time slot 1 is seeded for four carriers; the reservation has no slip type at first.
+        Exec("DELETE FROM t_reservation WHERE company_cd = '001' AND reserve_no = 99001")
+        Exec("INSERT INTO t_reservation (company_cd, reserve_no, den_toroku_dt, haitatsu_kibo_jikan) VALUES ('001', 99001, '2024-05-01', '1')")
+        Dim count = Function() CInt(Scalar("SELECT COUNT(*) FROM v_reservation WHERE company_cd = '001' AND reserve_no = 99001"))
+        Assert.Equal(1, count())
+        Exec("UPDATE t_reservation SET dentype = '100' WHERE company_cd = '001' AND reserve_no = 99001")
+        Assert.Equal(1, count())
+        Assert.Equal("午前中", Scalar("SELECT jikan_name FROM v_reservation WHERE company_cd = '001' AND reserve_no = 99001"))
+    End Sub
+
+    <Fact>
+    Public Sub UpdateRenamesTheHolidayTokenInMailTemplates()
+        Exec("DELETE FROM t_mail_hinagata WHERE hinagata_name = N'連休テスト'")
+        Exec("INSERT INTO t_mail_hinagata (kbn, kenmei, honbun, hinagata_name) VALUES ('1', N'件名', N'お届け：【ゴールデンウィーク送付】', N'連休テスト')")
+        CollectMessages()
+        Using upd As New RegistX.cls_update
+            upd.Update()
+        End Using
+        Assert.Equal("お届け：【祝日期間中送付】", Scalar("SELECT honbun FROM t_mail_hinagata WHERE hinagata_name = N'連休テスト'"))
+    End Sub
+
 End Class
