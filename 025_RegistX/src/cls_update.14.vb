@@ -222,7 +222,7 @@ Partial Public Class cls_update : Implements IDisposable
         sSql = sSql & "           116,   " & vbCrLf
         sSql = sSql & "           '',   " & vbCrLf
         sSql = sSql & "           COMPANY_CD,   " & vbCrLf
-        sSql = sSql & "           '1', '3', '1', null, '116 福山通運　子伝票(3))' FROM M_COMPANY ;"
+        sSql = sSql & "           '1', '3', '1', null, '116 福山通運　子伝票(3)' FROM M_COMPANY ;"
 
         MySqlInsertNonErr(sSql)
 
