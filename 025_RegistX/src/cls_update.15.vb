@@ -218,7 +218,7 @@ Partial Public Class cls_update : Implements IDisposable
 
         ' These values are joined straight into the SQL text, so each must stay a plain numeric
         ' literal.
-        Dim denType() As String = {"0", "1", "2", "3", "39", "40", "55", "60", "67", "68", "72", "73", "74", "82", "91", "100", "802"}
+        Dim denType() As String = {"1", "2", "3", "39", "40", "55", "60", "67", "68", "72", "73", "74", "82", "91", "100", "802"}
 
         For Each d As String In denType
 
@@ -252,7 +252,7 @@ Partial Public Class cls_update : Implements IDisposable
 
         sql = "  ALTER TABLE dbo.t_seikyu ADD seikyu_type char(1) NULL"
         Call MySqlInsertNonErr(sql)
-        sql = " ALTER TABLE dbo.w_tyumon ADD sysuser nvarchar(255) NOT NULL"
+        sql = " ALTER TABLE dbo.w_tyumon ADD sysuser nvarchar(255) NOT NULL CONSTRAINT DF_w_tyumon_sysuser DEFAULT system_user"
         Call MySqlInsertNonErr(sql)
 
         ' Right after adding seikyu_type as char(1), this turns it into nvarchar(2), so the column
