@@ -1251,19 +1251,19 @@ Partial Public Class cls_update
         SQL = SQL & "" & vbCrLf
         ' An AFTER DELETE trigger fires once per DELETE statement, even when that statement
         ' removes no rows. In that case deleted is empty, the assignment never runs, and @comp
-        ' stays NULL. Every delete below then compares company_cd = NULL, which matches nothing,
-        ' so no rows are removed.
+        ' stays NULL. Every delete below then finds no company code in deleted, which matches
+        ' nothing, so no rows are removed.
         SQL = SQL & " select @comp = company_cd from deleted" & vbCrLf
         SQL = SQL & "" & vbCrLf
-        ' This trigger deletes only from the six tables listed here, keyed by the single code held
-        ' in @comp. A table that should be cleared with its company must get its own delete line
-        ' in this body.
-        SQL = SQL & " delete from dbo.Nyukin where company_cd = @comp" & vbCrLf
-        SQL = SQL & "delete from m_ken_soryo where company_cd = @comp" & vbCrLf
-        SQL = SQL & "delete from dbo.m_cust_bunrui where company_cd = @comp" & vbCrLf
-        SQL = SQL & "delete from dbo.t_seikyu where company_cd = @comp" & vbCrLf
-        SQL = SQL & "delete from dbo.m_ctrl_toiawase where company_cd = @comp" & vbCrLf
-        SQL = SQL & "delete from dbo.m_cust_bunrui2 where company_cd = @comp" & vbCrLf
+        ' This trigger deletes only from the six tables listed here, keyed by every company code
+        ' held in deleted. A table that should be cleared with its company must get its own delete
+        ' line in this body.
+        SQL = SQL & " delete from dbo.Nyukin where company_cd in (select company_cd from deleted)" & vbCrLf
+        SQL = SQL & "delete from m_ken_soryo where company_cd in (select company_cd from deleted)" & vbCrLf
+        SQL = SQL & "delete from dbo.m_cust_bunrui where company_cd in (select company_cd from deleted)" & vbCrLf
+        SQL = SQL & "delete from dbo.t_seikyu where company_cd in (select company_cd from deleted)" & vbCrLf
+        SQL = SQL & "delete from dbo.m_ctrl_toiawase where company_cd in (select company_cd from deleted)" & vbCrLf
+        SQL = SQL & "delete from dbo.m_cust_bunrui2 where company_cd in (select company_cd from deleted)" & vbCrLf
         SQL = SQL & "" & vbCrLf
         SQL = SQL & "END"
         modMSSSql.MySqlInsertNonErr(SQL)
@@ -1279,7 +1279,7 @@ Partial Public Class cls_update
         SQL = SQL & "RETURNS  numeric(15) AS  " & vbCrLf
         SQL = SQL & "BEGIN" & vbCrLf
         SQL = SQL & "" & vbCrLf
-        SQL = SQL & "DECLARE @kingaku numeric(10)" & vbCrLf
+        SQL = SQL & "DECLARE @kingaku numeric(15)" & vbCrLf
         SQL = SQL & "" & vbCrLf
         ' A NULL mode is treated as '0', so a caller that passes no rounding setting always gets
         ' the fraction dropped toward zero.

@@ -164,4 +164,14 @@ Public Class RegistXTest
         Assert.Equal("お届け：【祝日期間中送付】", Scalar("SELECT honbun FROM t_mail_hinagata WHERE hinagata_name = N'連休テスト'"))
     End Sub
 
+    <Fact>
+    Public Sub DeletingTwoCompaniesAtOnceClearsTheRowsOfEach()
+        Exec("DELETE FROM m_company WHERE company_cd IN ('D1', 'D2')")
+        Exec("DELETE FROM Nyukin WHERE company_cd IN ('D1', 'D2')")
+        Exec("INSERT INTO m_company (company_cd, company_name) VALUES ('D1', N'一'), ('D2', N'二')")
+        Exec("INSERT INTO Nyukin (nyukin_cd, company_cd, nyukin_name) VALUES ('01', 'D1', N'現金'), ('01', 'D2', N'現金')")
+        Exec("DELETE FROM m_company WHERE company_cd IN ('D1', 'D2')")
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Nyukin WHERE company_cd IN ('D1', 'D2')")))
+    End Sub
+
 End Class
