@@ -285,7 +285,7 @@ Partial Public Class cls_update
         strsql = strsql & "           GETDATE(),   " & vbCrLf
         strsql = strsql & "           0,   " & vbCrLf
         strsql = strsql & "           '',   " & vbCrLf
-        strsql = strsql & "           118,   " & vbCrLf
+        strsql = strsql & "           140,   " & vbCrLf
         strsql = strsql & "           '',   " & vbCrLf
         strsql = strsql & "           COMPANY_CD,   " & vbCrLf
         strsql = strsql & "           '1', '2', '0', null, '118 日通航空 エクスプレスハイスピード 2' FROM M_COMPANY ;"
