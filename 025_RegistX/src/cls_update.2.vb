@@ -28,20 +28,43 @@ Partial Public Class cls_update
             If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\EXMENU\exmenu.exe") = True Then
                 Try
                     Try
-                        ' All nine moves share one Try. The first move that throws, for example on
-                        ' a missing source file or a locked target, skips every move after it. The
-                        ' files already moved stay in place, so EXMENU can end up with some new
-                        ' and some old files.
+                        ' Each of the nine moves has its own Try. A move that throws, for example on
+                        ' a missing source file or a locked target, leaves the old file in EXMENU,
+                        ' and the moves after it still run.
                         My.Computer.FileSystem.MoveFile(My.Application.Info.DirectoryPath & "\UPDATE\exmenu.exe", My.Application.Info.DirectoryPath & "\EXMENU\exmenu.exe", True)
+                    Catch ex As Exception
+                    End Try
+                    Try
                         My.Computer.FileSystem.MoveFile(My.Application.Info.DirectoryPath & "\UPDATE\cls.dll", My.Application.Info.DirectoryPath & "\EXMENU\cls.dll", True)
+                    Catch ex As Exception
+                    End Try
+                    Try
                         My.Computer.FileSystem.MoveFile(My.Application.Info.DirectoryPath & "\UPDATE\cmn.dll", My.Application.Info.DirectoryPath & "\EXMENU\cmn.dll", True)
+                    Catch ex As Exception
+                    End Try
+                    Try
                         My.Computer.FileSystem.MoveFile(My.Application.Info.DirectoryPath & "\UPDATE\Pao.BarCode.dll", My.Application.Info.DirectoryPath & "\EXMENU\Pao.BarCode.dll", True)
+                    Catch ex As Exception
+                    End Try
+                    Try
                         My.Computer.FileSystem.MoveFile(My.Application.Info.DirectoryPath & "\UPDATE\GallaNo.TalsaNex.v20.dll", My.Application.Info.DirectoryPath & "\EXMENU\GallaNo.TalsaNex.v20.dll", True)
+                    Catch ex As Exception
+                    End Try
+                    Try
                         My.Computer.FileSystem.MoveFile(My.Application.Info.DirectoryPath & "\UPDATE\DRADETEC.dll", My.Application.Info.DirectoryPath & "\EXMENU\DRADETEC.dll", True)
+                    Catch ex As Exception
+                    End Try
+                    Try
                         ' This is the only file renamed on the way: UPDATE\DENPRINTNET.DLL becomes
                         ' EXMENU\DENPRINT.DLL.
                         My.Computer.FileSystem.MoveFile(My.Application.Info.DirectoryPath & "\UPDATE\DENPRINTNET.DLL", My.Application.Info.DirectoryPath & "\EXMENU\DENPRINT.DLL", True)
+                    Catch ex As Exception
+                    End Try
+                    Try
                         My.Computer.FileSystem.MoveFile(My.Application.Info.DirectoryPath & "\UPDATE\print.dll", My.Application.Info.DirectoryPath & "\EXMENU\print.dll", True)
+                    Catch ex As Exception
+                    End Try
+                    Try
                         My.Computer.FileSystem.MoveFile(My.Application.Info.DirectoryPath & "\UPDATE\exmenu.exe.config", My.Application.Info.DirectoryPath & "\EXMENU\exmenu.exe.config", True)
                     Catch ex As Exception
                     End Try
