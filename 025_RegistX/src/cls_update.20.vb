@@ -146,7 +146,7 @@ Partial Public Class cls_update
         sql = sql & "RETURNS  numeric(15) AS  " & vbCrLf
         sql = sql & "BEGIN" & vbCrLf
         sql = sql & "" & vbCrLf
-        sql = sql & "DECLARE @kingaku numeric(10)" & vbCrLf
+        sql = sql & "DECLARE @kingaku numeric(15)" & vbCrLf
         sql = sql & "" & vbCrLf
         ' A NULL amount is treated as zero, so the function returns 0 rather than NULL for a
         ' missing amount.
@@ -548,7 +548,7 @@ Partial Public Class cls_update
         sql = sql & "koguti_flg," & vbCrLf
         sql = sql & "syoki_flg," & vbCrLf
         sql = sql & "dentype_koguti," & vbCrLf
-        sql = sql & "help_keyword" & vbCrLf
+        sql = sql & "help_keyword, siyo_flg" & vbCrLf
         sql = sql & ")" & vbTab & vbCrLf
         sql = sql & "SELECT " & vbTab & vbCrLf
         sql = sql & "inserted.dentype" & vbTab & "," & vbCrLf
@@ -572,7 +572,7 @@ Partial Public Class cls_update
         sql = sql & "inserted.koguti_flg," & vbCrLf
         sql = sql & "inserted.syoki_flg," & vbCrLf
         sql = sql & "inserted.dentype_koguti," & vbCrLf
-        sql = sql & "inserted.help_keyword" & vbCrLf
+        sql = sql & "inserted.help_keyword, inserted.siyo_flg" & vbCrLf
         sql = sql & "FROM inserted" & vbTab & vbCrLf
         sql = sql & "" & vbCrLf
         ' syoki_flg is also copied into the shared Single_DenType row. The latest value written by
