@@ -62,6 +62,9 @@ Partial Public Class cls_update
         strSQL = strSQL & "	) ON [PRIMARY]" & vbCrLf
         MySqlInsertNonErr(strSQL)
 
+        strSQL = "ALTER TABLE dbo.CTICustomer ADD Customer_tel2 nvarchar(15) NULL"
+        MySqlInsertNonErr(strSQL)
+
         strSQL = ""
         strSQL = strSQL & "CREATE NONCLUSTERED INDEX IX_CTICustomer_2 ON dbo.CTICustomer" & vbCrLf
         strSQL = strSQL & "	(" & vbCrLf
