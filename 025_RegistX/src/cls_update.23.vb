@@ -256,8 +256,8 @@ Partial Public Class cls_update
         w_Sql = w_Sql & "                                  dbo.t_reservation.irai_id = irainusi.Customer_id LEFT OUTER JOIN" & vbCrLf
         w_Sql = w_Sql & "                                  dbo.Customer AS todokesaki ON dbo.t_reservation.company_cd = todokesaki.company_cd AND " & vbCrLf
         w_Sql = w_Sql & "                                  dbo.t_reservation.todoke_id = todokesaki.Customer_id LEFT OUTER JOIN" & vbCrLf
-        w_Sql = w_Sql & "                                  dbo.m_kibojikan ON dbo.t_reservation.company_cd = dbo.m_kibojikan.company_cd AND " & vbCrLf
-        w_Sql = w_Sql & "                                  dbo.t_reservation.haitatsu_kibo_jikan = dbo.m_kibojikan.kibo_jikan LEFT OUTER JOIN" & vbCrLf
+        w_Sql = w_Sql & "                                  (SELECT DISTINCT company_cd, kibo_jikan FROM dbo.m_kibojikan) AS m_kibojikan ON dbo.t_reservation.company_cd = m_kibojikan.company_cd AND " & vbCrLf
+        w_Sql = w_Sql & "                                  dbo.t_reservation.haitatsu_kibo_jikan = m_kibojikan.kibo_jikan LEFT OUTER JOIN" & vbCrLf
         w_Sql = w_Sql & "                                  dbo.m_noshi ON dbo.t_reservation.noshi_cd = dbo.m_noshi.noshi_cd AND dbo.t_reservation.company_cd = dbo.m_noshi.company_cd LEFT OUTER JOIN" & vbCrLf
         ' After the outer joins, the INNER JOIN to t_syukkasiji drops reservations that have no
         ' shipping rows. It also gives one output row per shipping row. For example, a reservation
@@ -287,7 +287,7 @@ Partial Public Class cls_update
         w_Sql = w_Sql & "                                  todokesaki.Customer_fax AS todokesaki_fax, todokesaki.Customer_email AS todokesaki_email, todokesaki.Customer_name2 AS todokesaki_name2, " & vbCrLf
         ' For each yobi column, '1' shows as 不可 (not allowed). Everything else, including NULL,
         ' shows as 可 (allowed).
-        w_Sql = w_Sql & "                                  dbo.t_reservation.haitatsu_kibo_jikan, dbo.m_kibojikan.jikan_name, CASE dbo.t_reservation.yobi1 WHEN '1' THEN '不可' ELSE '可' END AS yobi_getu, " & vbCrLf
+        w_Sql = w_Sql & "                                  dbo.t_reservation.haitatsu_kibo_jikan, m_kibojikan.jikan_name, CASE dbo.t_reservation.yobi1 WHEN '1' THEN '不可' ELSE '可' END AS yobi_getu, " & vbCrLf
         w_Sql = w_Sql & "                                  CASE dbo.t_reservation.yobi2 WHEN '1' THEN '不可' ELSE '可' END AS yobi_ka, " & vbCrLf
         w_Sql = w_Sql & "                                  CASE dbo.t_reservation.yobi3 WHEN '1' THEN '不可' ELSE '可' END AS yobi_sui, " & vbCrLf
         w_Sql = w_Sql & "                                  CASE dbo.t_reservation.yobi4 WHEN '1' THEN '不可' ELSE '可' END AS yobi_moku, " & vbCrLf
@@ -348,8 +348,8 @@ Partial Public Class cls_update
         w_Sql = w_Sql & "                                  dbo.t_reservation.irai_id = irainusi.Customer_id LEFT OUTER JOIN" & vbCrLf
         w_Sql = w_Sql & "                                  dbo.Customer AS todokesaki ON dbo.t_reservation.company_cd = todokesaki.company_cd AND " & vbCrLf
         w_Sql = w_Sql & "                                  dbo.t_reservation.todoke_id = todokesaki.Customer_id LEFT OUTER JOIN" & vbCrLf
-        w_Sql = w_Sql & "                                  dbo.m_kibojikan ON dbo.t_reservation.company_cd = dbo.m_kibojikan.company_cd AND " & vbCrLf
-        w_Sql = w_Sql & "                                  dbo.t_reservation.haitatsu_kibo_jikan = dbo.m_kibojikan.kibo_jikan LEFT OUTER JOIN" & vbCrLf
+        w_Sql = w_Sql & "                                  (SELECT company_cd, kibo_jikan, MIN(jikan_name) AS jikan_name FROM dbo.m_kibojikan GROUP BY company_cd, kibo_jikan) AS m_kibojikan ON dbo.t_reservation.company_cd = m_kibojikan.company_cd AND " & vbCrLf
+        w_Sql = w_Sql & "                                  dbo.t_reservation.haitatsu_kibo_jikan = m_kibojikan.kibo_jikan LEFT OUTER JOIN" & vbCrLf
         w_Sql = w_Sql & "                                  dbo.m_noshi ON dbo.t_reservation.noshi_cd = dbo.m_noshi.noshi_cd AND dbo.t_reservation.company_cd = dbo.m_noshi.company_cd LEFT OUTER JOIN" & vbCrLf
         w_Sql = w_Sql & "                                  dbo.Nyukin ON dbo.Nyukin.nyukin_cd = dbo.t_reservation.nyukin_cd AND dbo.Nyukin.company_cd = dbo.t_reservation.company_cd"
         cmn.modMSSSql.MySqlInsertNonErr(w_Sql)
