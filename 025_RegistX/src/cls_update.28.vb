@@ -150,7 +150,7 @@ Partial Public Class cls_update
         sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "case  when len(Customer.Customer_zip) > 3 then '〒'+ left(Customer.Customer_zip, 3)+'-'+SUBSTRING(Customer.Customer_zip, 4, 4) else '〒'+ Customer.Customer_zip end,  " & vbNewLine
         ' Under the default CONCAT_NULL_YIELDS_NULL setting, a null add1 or add2 makes this column
         ' null on shipping rows.
-        sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "Customer.Customer_add1 + Customer.Customer_add2, " & vbNewLine
+        sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "isnull(Customer.Customer_add1, '') + isnull(Customer.Customer_add2, ''), " & vbNewLine
         sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "Customer.Customer_add3,   " & vbNewLine
         sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "case @tel when '1' then 'TEL:' + isnull(Customer.Customer_tel, '') else '' end, " & vbNewLine
         sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "Customer.Customer_name2, " & vbNewLine
@@ -240,7 +240,7 @@ Partial Public Class cls_update
         sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "'(' + REPLICATE('0', 7 - len(Buy.seikyu_cd)) + cast(Buy.seikyu_cd as nvarchar(7)) + ')' H_8_3_SeikyuCd," & vbNewLine
         sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "isnull(Customer.Customer_name, '') + '　' + case isnull( Customer.keisyo, '' ) when '001' then '様' when '002' then '御中' when '003' then '先生' else '' end H_7_3_SeikyuName1, " & vbNewLine
         sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "case  when len(Customer.Customer_zip) > 3 then '〒'+ left(Customer.Customer_zip, 3)+'-'+SUBSTRING(Customer.Customer_zip, 4, 4) else '〒'+ Customer.Customer_zip end H_2_3_SeikyuZip,  " & vbNewLine
-        sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "Customer.Customer_add1 + Customer.Customer_add2 H_3_3_SeikyuAdd1, " & vbNewLine
+        sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "isnull(Customer.Customer_add1, '') + isnull(Customer.Customer_add2, '') H_3_3_SeikyuAdd1, " & vbNewLine
         sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "Customer.Customer_add3 H_4_3_SeikyuAdd2,  " & vbNewLine
         sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "case @tel when '1' then 'TEL:' + isnull(Customer.Customer_tel, '') else '' end H_9_3_SeikyuTel, " & vbNewLine
         sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "Customer.Customer_name2 H_5_3_SeikyuName2, " & vbNewLine
@@ -318,7 +318,7 @@ Partial Public Class cls_update
         sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "'(' + REPLICATE('0', 7 - len(Buy.seikyu_cd)) + cast(Buy.seikyu_cd as nvarchar(7)) + ')'," & vbNewLine
         sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "isnull(Customer.Customer_name, '') + '　' + case isnull( Customer.keisyo, '' ) when '001' then '様' when '002' then '御中' when '003' then '先生' else '' end, " & vbNewLine
         sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "case  when len(Customer.Customer_zip) > 3 then '〒'+ left(Customer.Customer_zip, 3)+'-'+SUBSTRING(Customer.Customer_zip, 4, 4) else '〒'+ Customer.Customer_zip end,  " & vbNewLine
-        sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "Customer.Customer_add1 + Customer.Customer_add2, " & vbNewLine
+        sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "isnull(Customer.Customer_add1, '') + isnull(Customer.Customer_add2, ''), " & vbNewLine
         sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "Customer.Customer_add3,   " & vbNewLine
         sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "case @tel when '1' then 'TEL:' + isnull(Customer.Customer_tel, '') else '' end, " & vbNewLine
         sSQL += vbTab & vbTab & vbTab & vbTab & vbTab & "Customer.Customer_name2, " & vbNewLine
