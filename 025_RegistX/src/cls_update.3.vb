@@ -781,7 +781,7 @@ Partial Public Class cls_update
         Myqry += "           '',   " & vbNewLine
         Myqry += "           441,   " & vbNewLine
         Myqry += "           '',      " & vbNewLine
-        Myqry += "           '1', '1', '0', null, '440 ヤマト伝票 時間帯 コレクト' ) ;"
+        Myqry += "           '1', '1', '0', null, '441 ヤマト伝票 時間帯 コレクト 代金表示無' ) ;"
         cmn.modMSSSql.MySqlInsertNonErr(Myqry)
 
         Myqry = ""
@@ -814,7 +814,7 @@ Partial Public Class cls_update
         Myqry += "           441,   " & vbNewLine
         Myqry += "           '',   " & vbNewLine
         Myqry += "           COMPANY_CD,   " & vbNewLine
-        Myqry += "           '1', '1', '0', null, '440 ヤマト伝票 時間帯 コレクト' FROM M_COMPANY ;"
+        Myqry += "           '1', '1', '0', null, '441 ヤマト伝票 時間帯 コレクト 代金表示無' FROM M_COMPANY ;"
 
         cmn.modMSSSql.MySqlInsertNonErr(Myqry)
         ' Template row for code 442.
@@ -1164,7 +1164,7 @@ Partial Public Class cls_update
         Myqry += "           '',   " & vbNewLine
         Myqry += "           450,   " & vbNewLine
         Myqry += "           '',      " & vbNewLine
-        Myqry += "           '1', '1', '0', null, '449 ヤマトコレクト5時間帯変更 代金表示無' ) ;"
+        Myqry += "           '1', '1', '0', null, '450 ヤマトコレクト5時間帯変更 代金表示無' ) ;"
         cmn.modMSSSql.MySqlInsertNonErr(Myqry)
 
         Myqry = ""
@@ -1197,7 +1197,7 @@ Partial Public Class cls_update
         Myqry += "           450,   " & vbNewLine
         Myqry += "           '',   " & vbNewLine
         Myqry += "           COMPANY_CD,   " & vbNewLine
-        Myqry += "           '1', '1', '0', null, '449 ヤマトコレクト5時間帯変更 代金表示無' FROM M_COMPANY ;"
+        Myqry += "           '1', '1', '0', null, '450 ヤマトコレクト5時間帯変更 代金表示無' FROM M_COMPANY ;"
 
         cmn.modMSSSql.MySqlInsertNonErr(Myqry)
 
