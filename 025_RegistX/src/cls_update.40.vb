@@ -217,7 +217,7 @@ Partial Public Class cls_update
         ' This company-row insert for 462 carries its own copy of denname and help_keyword,
         ' separate from the template row. Changing one statement does not change the other.
         strSQL = strSQL & "  SELECT '462',   " & vbCrLf
-        strSQL = strSQL & "           'ヤマト伝票(稲城) 時間帯変更',   " & vbCrLf
+        strSQL = strSQL & "           'ヤマト伝票(稲城)  時間帯変更',   " & vbCrLf
         strSQL = strSQL & "           '0',   " & vbCrLf
         strSQL = strSQL & "           0,   " & vbCrLf
         strSQL = strSQL & "           0,   " & vbCrLf
