@@ -482,7 +482,7 @@ Partial Public Class cls_update
         sql += "           GETDATE(),   " & vbCrLf
         sql += "           0,   " & vbCrLf
         sql += "           '',   " & vbCrLf
-        sql += "           200,   " & vbCrLf
+        sql += "           201,   " & vbCrLf
         sql += "           '',   " & vbCrLf
         sql += "           COMPANY_CD,   " & vbCrLf
         sql += "           '1', '10', '0', null, '200 ぶどう ゆうパック伝票' FROM M_COMPANY ;"
