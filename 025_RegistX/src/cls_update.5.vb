@@ -360,7 +360,7 @@ Partial Public Class cls_update
         sql &= "BEGIN" & vbNewLine
         sql &= vbTab & "SET NOCOUNT ON;" & vbNewLine
         sql &= vbTab & vbNewLine
-        sql &= "DECLARE @denno as numeric(8,0)" & vbNewLine
+        sql &= "DECLARE @denno as numeric(11,0)" & vbNewLine
         sql &= "DECLARE @com as nvarchar(10)" & vbNewLine
         sql &= "DECLARE @torokudt as datetime" & vbNewLine
         sql &= "DECLARE @rowno as numeric(5,0)" & vbNewLine
