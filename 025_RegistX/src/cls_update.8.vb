@@ -1686,6 +1686,10 @@ Partial Public Class cls_update : Implements IDisposable
         cmn.modMSSSql.MySqlInsertNonErr(SqlTxt)
 
         SqlTxt = ""
+        SqlTxt = "ALTER TABLE dbo.Print_status ADD export_yoteidt datetime NULL"
+        cmn.modMSSSql.MySqlInsertNonErr(SqlTxt)
+
+        SqlTxt = ""
         ' This trigger is on Buy_detail and fires after UPDATE only. Inserts and deletes of order
         ' lines never reset Print_status through it.
         SqlTxt = "Create TRIGGER [dbo].[trg_printstatub2Update] " + vbCrLf
@@ -1697,7 +1701,7 @@ Partial Public Class cls_update : Implements IDisposable
         ' back to the statement that fired it.
         SqlTxt = SqlTxt + "	SET NOCOUNT ON;" + vbCrLf
         SqlTxt = SqlTxt + "	" + vbCrLf
-        SqlTxt = SqlTxt + "DECLARE @denno as numeric(8,0)" + vbCrLf
+        SqlTxt = SqlTxt + "DECLARE @denno as numeric(11,0)" + vbCrLf
         SqlTxt = SqlTxt + "DECLARE @com as nvarchar(10)" + vbCrLf
         SqlTxt = SqlTxt + "DECLARE @torokudt as datetime" + vbCrLf
         SqlTxt = SqlTxt + "DECLARE @rowno as numeric(5,0)" + vbCrLf
@@ -1773,7 +1777,7 @@ Partial Public Class cls_update : Implements IDisposable
         SqlTxt = SqlTxt + "BEGIN" + vbCrLf
         SqlTxt = SqlTxt + "	SET NOCOUNT ON;" + vbCrLf
         SqlTxt = SqlTxt + "	" + vbCrLf
-        SqlTxt = SqlTxt + "DECLARE @denno as numeric(8,0)" + vbCrLf
+        SqlTxt = SqlTxt + "DECLARE @denno as numeric(11,0)" + vbCrLf
         SqlTxt = SqlTxt + "DECLARE @com as nvarchar(10)" + vbCrLf
         SqlTxt = SqlTxt + "DECLARE @torokudt as datetime" + vbCrLf
         SqlTxt = SqlTxt + "DECLARE @rowno as numeric(5,0)" + vbCrLf
