@@ -158,7 +158,7 @@ Partial Public Class cls_update
 
         Call MySqlInsertNonErr(sqlstr)
 
-        sqlstr = sqlstr & "ALTER TABLE [dbo].[t_mitumori_d]  WITH CHECK ADD  CONSTRAINT [FK_t_mitumori_d_t_mitumori_h] FOREIGN KEY([company_cd], [mitumori_no], [reg_dt])" & vbCrLf
+        sqlstr = "ALTER TABLE [dbo].[t_mitumori_d]  WITH CHECK ADD  CONSTRAINT [FK_t_mitumori_d_t_mitumori_h] FOREIGN KEY([company_cd], [mitumori_no], [reg_dt])" & vbCrLf
         sqlstr = sqlstr & "REFERENCES [dbo].[t_mitumori_h] ([company_cd], [mitumori_no], [reg_dt])" & vbCrLf
         sqlstr = sqlstr & "ON DELETE CASCADE" & vbCrLf
 
