@@ -8,6 +8,7 @@ Public Class Form1
         ' The fields above must be set before the shared object is handed to the dialog.
         Dlg.SetValue(ClsGloval)
         Dlg.ShowDialog()
+        Dlg.Dispose()
 
     End Sub
 End Class
