@@ -149,11 +149,11 @@ Public Class Frm_irai
 
         Dim frm = New Frm_todoke
         frm.ShowDialog()
+        frm.Dispose()
 
         Select Case NextWindowState
 
             Case WState.Finish
-                frm.Dispose()
                 Me.Close()
             Case WState.Irai
 
@@ -179,6 +179,8 @@ Public Class Frm_irai
         AddHandler Frm.Select_Customer, New FrmLookupCust.Select_CustomerEventHandler(AddressOf Select_Customer)
 
         Frm.ShowDialog()
+        RemoveHandler Frm.Select_Customer, New FrmLookupCust.Select_CustomerEventHandler(AddressOf Select_Customer)
+        Frm.Dispose()
 
         '住所情報たちがおかしいときバルーン表示
         If Uct_cust1.TipShown Then
