@@ -161,10 +161,10 @@ Public Class Frm_printjoken
 
         Dim f_after As New Frm_afterprint
         f_after.ShowDialog()
+        f_after.Dispose()
 
         Select Case NextWindowState
             Case WState.Irai, WState.Todoke, WState.Finish
-                f_after.Dispose()
                 Me.Close()
         End Select
     End Sub
@@ -512,7 +512,9 @@ Public Class Frm_printjoken
         End If
 
         'Update実行
+        Dim W_total As Decimal = TotalAmount
         If ue_update(PrintJoken) = False Then
+            TotalAmount = W_total
             Return False
         End If
 
