@@ -142,6 +142,7 @@ Public Class Frm_todoke
 
         Dim frmkibo As New Frm_kibobi
         frmkibo.ShowDialog()
+        frmkibo.Dispose()
 
         '画面に戻るまたはnextに行っていた場合
         Select Case NextWindowState
@@ -168,6 +169,7 @@ Public Class Frm_todoke
         AddHandler frm.Select_Customer, AddressOf Select_Customer
 
         frm.ShowDialog()
+        frm.Dispose()
 
         ' The balloon tip is shown again after the lookup dialog closes.
         If Uct_cust1.TipShown = True Then
