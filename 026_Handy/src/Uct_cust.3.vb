@@ -67,7 +67,9 @@ Partial Public Class Uct_cust
         dblret = Me.TelDatabase.FindTelNo2(tel)
 
         ' The duplicate check runs before the fields below are overwritten with directory data.
-        If DoubleCheckCust(tel) <> 0 Then
+        If DoubleCheckCust(tel) > 0 Then
+            Me.TelDatabase.Close()
+            Exit Sub
 
         End If
 
@@ -291,7 +293,7 @@ Partial Public Class Uct_cust
             ' An exception in any assignment stops the rest silently. Fields that were already set
             ' keep their new values.
             idx = CInt(DirectCast(sender, ToolStripMenuItem).Text.Split(New Char() {" "c})(0))
-            name = DirectCast(sender, ToolStripMenuItem).Text.Split(New Char() {" "c})(2)
+            name = DirectCast(sender, ToolStripMenuItem).Text.Split(New Char() {" "c}, 3)(2)
             Me.txt_customer_name.Text = name
             ' Unlike SearchTelData, this always replaces the phone number, whatever was typed.
             Me.txt_Customer_tel.Text = Me.TelData(0, idx)
@@ -352,7 +354,7 @@ Partial Public Class Uct_cust
         Me.txt_Customer_add2.Text = add2
         Me.txt_Customer_add3.Text = add3
 
-        DoubleCheckCust(tel)
+        DoubleCheckCust(Replace(tel, "-", ""))
 
     End Sub
     ''' <summary>
@@ -790,6 +792,7 @@ Partial Public Class Uct_cust
 
         AddHandler ofrm.Select_Customer, AddressOf Select_Customer
         ofrm.ShowDialog()
+        ofrm.Dispose()
     End Sub
 
     Private Sub ckb_send_flg_CheckedChanged(sender As System.Object, e As System.EventArgs)
