@@ -35,9 +35,9 @@ Partial Class Uct_cust
                 Case "ComboBox"
                     If LookupTable.Item(oCtrl.name.ToString) <> oCtrl.SelectedIndex Then Return False
                 Case "Panel"
-                    CheckEdit(oCtrl)
+                    If Not CheckEdit(oCtrl) Then Return False
                 Case "GroupBox"
-                    CheckEdit(oCtrl)
+                    If Not CheckEdit(oCtrl) Then Return False
                 Case "MaskedTextBox"
                     If LookupTable.Item(oCtrl.name.ToString) <> oCtrl.text Then Return False
                 Case "RichTextBox"
@@ -134,7 +134,7 @@ Partial Class Uct_cust
         Next
         ' PhoneNumber is kept in the public field so Get_City and Get_Town query with the same
         ' value without re-reading the field.
-        PhoneNumber = Me.txt_Customer_tel.Text.Trim
+        PhoneNumber = Trim(PhoneNumber)
         cnt = m_ZipObj.FindKen(PhoneNumber, True, p_Option)
 
         If cnt > 0 Then
@@ -213,9 +213,9 @@ Partial Class Uct_cust
 
         cnt = m_ZipObj.FindTown(PhoneNumber, True, p_Ken, p_Option)
         If cnt > 0 Then
-            ' Unlike the other lists, this makes cnt + 1 columns, so GetLength(1) is one more than
-            ' the number of towns found and column cnt stays Nothing.
-            ReDim m_TownList(4, cnt)
+            ' As with the other lists, the second dimension equals cnt, so GetLength(1) is the
+            ' number of towns found.
+            ReDim m_TownList(4, cnt - 1)
             Dim lstTown As List(Of ToolStripMenuItem) = New List(Of ToolStripMenuItem)
             For i = 0 To cnt - 1
                 m_ZipObj.TownGetInfo(i, town_code, town_h, town_k, zip_code, g_zip_code)
@@ -346,7 +346,7 @@ Partial Class Uct_cust
                         If m_TownList.GetLength(1) = 1 Then
                             If cm_town.Items.Count > 0 Then
                                 Me.txt_Customer_add3.Text = cm_town.Items(0).Text.Split(Space(1))(2)
-                                Me.txt_Customer_zip.Text = Trim(m_TownList(0, CInt(is_town)))
+                                Me.txt_Customer_zip.Text = Trim(m_TownList(0, 0))
                                 txt_Customer_add3.Select(Me.txt_Customer_add3.Text.Length, 0)
                             End If
                         ElseIf m_TownList.GetLength(1) > 1 Then

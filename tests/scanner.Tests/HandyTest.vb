@@ -91,6 +91,36 @@ Public Class HandyTest
         Return messages
     End Function
 
+    ''' <summary>Runs the address box's own handler of that event, as focusing it or pressing a key in it does.</summary>
+    Private Shared Sub Handle(uct As Control, handler As String, e As EventArgs)
+        Dim box = uct.Controls.Find(handler.Substring(0, handler.LastIndexOf("_"c)), True)(0)
+        uct.GetType().GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(uct, {box, e})
+    End Sub
+
+    <Fact>
+    Public Sub ACityWithOneTownFillsTheTownAndItsPostalCode()
+        Company("265")
+        GallaNo.DBEZip.ZipDB.DicFolder = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Tel辞書", "市外市内局番・郵便番号辞書")
+        Dim messages = Dialogs.CollectMessages()
+        Using irai As New Handy.Frm_irai
+            irai.SetValue(New cls.Cls_GlovalValiable With {.gs_company = "265", .gs_inidenpyo = "51", .gs_nyukin = "001"})
+            irai.Show()
+            Application.DoEvents()
+            Dim uct = Find(Of Control)(irai, "Uct_cust1")
+            Find(Of TextBox)(irai, "txt_Customer_tel").Text = "06-1234-5678"
+            Handle(uct, "txt_Customer_add1_GotFocus", EventArgs.Empty)
+            Assert.Equal("大阪府", Find(Of TextBox)(irai, "txt_Customer_add1").Text)
+            Handle(uct, "txt_Customer_add2_GotFocus", EventArgs.Empty)
+            Dim cities = DirectCast(uct.GetType().GetProperty("cm_city", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(uct), ContextMenuStrip)
+            cities.Items(0).PerformClick()
+            Assert.Equal("大阪市中央区", Find(Of TextBox)(irai, "txt_Customer_add2").Text)
+            ' 大阪市中央区 has the one town 北浜 (541-0041): F4 in the town box fills it and its postal code.
+            Handle(uct, "txt_Customer_add3_KeyDown", New KeyEventArgs(Keys.F4))
+            Assert.Equal("北浜", Find(Of TextBox)(irai, "txt_Customer_add3").Text)
+            Assert.Equal("5410041", Find(Of MaskedTextBox)(irai, "txt_Customer_zip").Text.Replace("-", ""))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub WizardSavesTheOrderInOneGoAndPrintsItsSlip()
         Company("261")
