@@ -163,7 +163,7 @@ Partial Public Class Uct_cust
             txt = cmb.Text
         End If
 
-        Dim fnt As Font = New Font(txt, cmb.Font.Size)
+        Dim fnt As Font = New Font(cmb.Font.FontFamily, cmb.Font.Size)
         Dim sb As SolidBrush
         Dim tx As Single
         Try
