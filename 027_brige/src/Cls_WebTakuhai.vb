@@ -187,6 +187,8 @@ Public Class Cls_WebTakuhai
             Else
                 customer_id = CLng(dr.Item("irai_id"))
             End If
+            ' Set after the insert, so the order (not a new customer row) takes the payment code.
+            c_irai.Cnyukin = nyukin
             If CStr(BlankCheckValue(dr.Item("todokename"))).ToString.Length > 50 Then
                 c_todoke.Cname = Left(CStr(BlankCheckValue(dr.Item("todokename"))).ToString, 50)
                 errdata &= "届け先 名称が50桁以上です。" & vbCrLf
@@ -376,10 +378,10 @@ Public Class Cls_WebTakuhai
         ' '0'. union_no 0 comes before union_no 1 in the ORDER BY, so the fee row always comes
         ' after the web order rows and fills the last slot or starts a new detail.
         sql &= "UNION ALL " & vbCrLf
-        sql &= "SELECT 1, 1, (SELECT syohin_name FROM m_syohin WHERE company_cd = '001' and syohin_cd = '998'), " & vbCrLf
+        sql &= "SELECT 1, 1, (SELECT syohin_name FROM m_syohin WHERE company_cd = '" & ClsGloval.gs_company & "' and syohin_cd = '998'), " & vbCrLf
         sql &= "t_weborder_h.daihiki, 1, '998', '998', " & vbCrLf
-        sql &= "(SELECT syo_flg FROM m_syohin WHERE company_cd = '001' and syohin_cd = '998'), " & vbCrLf
-        sql &= "(SELECT kumiawase_flg FROM m_syohin WHERE company_cd = '001' and syohin_cd = '998') " & vbCrLf
+        sql &= "(SELECT syo_flg FROM m_syohin WHERE company_cd = '" & ClsGloval.gs_company & "' and syohin_cd = '998'), " & vbCrLf
+        sql &= "(SELECT kumiawase_flg FROM m_syohin WHERE company_cd = '" & ClsGloval.gs_company & "' and syohin_cd = '998') " & vbCrLf
         sql &= "FROM t_weborder_h " & vbCrLf
         sql &= "WHERE ( t_weborder_h.orderno = " & denno.ToString & " ) and " & vbCrLf
         sql &= "( t_weborder_h.orderdate = '" & regdt.ToString("yyyy/MM/dd HH:mm:ss") & "' ) and " & vbCrLf

@@ -24,6 +24,34 @@ Public Class BrigeTest
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AWebOrderOfAKnownCustomerKeepsItsPaymentCode()
+        ' An order whose ordering customer is already registered (irai_id set) reuses that customer; the order keeps its own payment code 002 (後入金), so its payment status is 2.
+        Dim slip = Db.Scalar("SELECT syoki_flg FROM User_DenType WHERE company_cd = '001' AND username = SYSTEM_USER AND dentype = '101'")
+        Db.Exec("UPDATE User_DenType SET syoki_flg = '1' WHERE company_cd = '001' AND username = SYSTEM_USER AND dentype = '101'")
+        Try
+            Dim orderno = 7800000 + New Random().Next(99999)
+            Dim orderdate = New Date(2026, 11, 4, 9, 15, 0)
+            Dim custid = 9924000 + orderno Mod 1000
+            Db.Exec("DELETE FROM Customer WHERE company_cd = '001' AND Customer_id = @p0", custid)
+            Db.Exec("INSERT INTO Customer (Customer_id, company_cd, Customer_name, Customer_kana, Customer_tel, non_search_flg, send_flg) VALUES (@p0, '001', N'常連次郎', N'ｼﾞｮｳﾚﾝｼﾞﾛｳ', '03-2222-3333', '0', '1')", custid)
+            Db.Exec("IF NOT EXISTS (SELECT * FROM m_syohin WHERE company_cd = '001' AND syohin_cd = 'WEB77') INSERT INTO m_syohin (company_cd, syohin_cd, syohin_name, tanka, syo_flg, kumiawase_flg) VALUES ('001', 'WEB77', N'ウェブりんご', 1500, '1', '0')")
+            Db.Exec("INSERT INTO t_weborder_h (orderdate, orderno, irainame, iraikana, iraizip, iraipref, iraiadd1, iraitel, iraiemail, todokename, todokekana, todokezip, todokepref, todokeadd1, todoketel, soryo, daihiki, nyukin_cd, dentype, biko, torikomi_flg, irai_id) " &
+                    "VALUES (@p0, @p1, N'常連次郎', N'ジョウレンジロウ', '100-0001', N'東京都', N'千代田区3-3', '03-2222-3333', 'jiro@example.jp', N'届先花子', N'トドケサキハナコ', '530-0001', N'大阪府', N'北区2-2', '06-3333-4444', '800', '0', '002', '1', '', '0', @p2)", orderdate, orderno, custid)
+            Db.Exec("INSERT INTO t_weborder_d (orderdate, orderno, row, syocd, syoname, suryo, tanka, syohin_id) VALUES (@p0, @p1, 1, 'WEB77', N'ウェブりんご', '1', '1500', 'WEB77')", orderdate, orderno)
+
+            Assert.Equal(0, Brige("2", "001", orderno.ToString(), orderdate.ToString("yyyy/MM/dd HH:mm:ss")))
+
+            Dim denno = Db.Scalar("SELECT Denno FROM t_weborder_h WHERE orderno = @p0", orderno)
+            Dim buy = Db.Rows("SELECT Customer_id, Customer_nyukin, Nyukin_Status FROM Buy WHERE company_cd = '001' AND Denno = @p0", denno).Rows(0)
+            Assert.Equal(CLng(custid), CLng(buy("Customer_id")))
+            Assert.Equal("002", buy("Customer_nyukin").ToString())
+            Assert.Equal("2", buy("Nyukin_Status").ToString())
+        Finally
+            Db.Exec("UPDATE User_DenType SET syoki_flg = @p0 WHERE company_cd = '001' AND username = SYSTEM_USER AND dentype = '101'", slip)
+        End Try
+    End Sub
+
     Private Shared Sub TakeAWebOrder()
         Dim orderno = 7700000 + New Random().Next(99999)
         Dim orderdate = New Date(2026, 11, 3, 10, 20, 30)
