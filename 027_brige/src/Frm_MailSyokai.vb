@@ -207,7 +207,8 @@ Public Class Frm_MailSyokai
 
                 Case "3"
                     '送り状種類
-                    Dim val As String = DentypeList(cbo_dentype.SelectedIndex)
+                    Dim val As String = ""
+                    If cbo_dentype.SelectedIndex >= 0 Then val = DentypeList(cbo_dentype.SelectedIndex)
                     If val <> "" Then
                         If is_custkbn = "2" Then
                             ' Exit Function returns False with no message. ue_query then returns
@@ -226,11 +227,16 @@ Public Class Frm_MailSyokai
                 Case "4"
                     '摘要
                     Dim val As String = Me.cbo_tekiyo.Text.Replace("'", "''")
+                    If Me.cbo_tekiyo.SelectedIndex >= 0 Then val = TekiyoList(Me.cbo_tekiyo.SelectedIndex).Replace("'", "''")
                     If val <> "" Then
                         If is_custkbn = "2" Then
                             Exit Function
                         ElseIf is_custkbn = "3" Then
-                            ls_where_custSearch = "and ( Buy_detail.tekiyo_cd like '%" & val & "%') "
+                            If Me.cbo_tekiyo.SelectedIndex >= 0 Then
+                                ls_where_custSearch = "and ( Buy_detail.tekiyo_cd = '" & val & "') "
+                            Else
+                                ls_where_custSearch = "and ( Buy_detail.tekiyo_cd like '%" & val & "%') "
+                            End If
                         Else
                             Exit Function
 
@@ -507,6 +513,7 @@ Public Class Frm_MailSyokai
         lc_con = New System.Data.OleDb.OleDbConnection
         If Not (cmn.modMSSSql.MSSSqlConnect(lc_con, True)) Then Exit Sub
 
+        Try
         Using lcmd As New System.Data.OleDb.OleDbCommand
 
             With lcmd
@@ -625,6 +632,7 @@ Public Class Frm_MailSyokai
                 End Using
             End With
         End Using
+        Finally
 
         ' The Using blocks dispose the command and reader but not the connection, so the
         ' connection is closed here.
@@ -635,6 +643,7 @@ Public Class Frm_MailSyokai
         fp_list.ResumeLayout(True)
 
         Me.Cursor = Cursors.Default
+        End Try
 
 
     End Sub
@@ -1100,8 +1109,8 @@ Public Class Frm_MailSyokai
     End Sub
 
     ''' <summary>
-    ''' TekiyoList and the combo items share indexes, with "" first. CreateSql reads cbo_tekiyo.Text
-    ''' rather than TekiyoList. If the select fails, both stay empty; with no rows, SelectedIndex
+    ''' TekiyoList and the combo items share indexes, with "" first. CreateSql looks the code up in
+    ''' TekiyoList by SelectedIndex. If the select fails, both stay empty; with no rows, SelectedIndex
     ''' stays -1.
     ''' </summary>
     Private Sub GetTekiyo()
