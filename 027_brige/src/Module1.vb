@@ -48,6 +48,9 @@ Module Module1
                     cFrm.ShowDialog()
                 Case "2"
                     '出荷処理（等価交換商品）
+                    If CmdArgs.Length < 4 Then
+                        Return
+                    End If
                     comcd = CmdArgs(1)
                     ' CmdArgs(2) and CmdArgs(3) are converted implicitly, the date by the current
                     ' culture. Text that is not a number or a date throws here, before any
