@@ -44,7 +44,7 @@ Public Class Cls_Combo
         ar.Add(New cmn.clsComboList(12, "Windows 2003 Server"))
         ar.Add(New cmn.clsComboList(13, "Windows 2008 Foundation"))
         ar.Add(New cmn.clsComboList(14, "Windows 2008 Server"))
-        ar.Add(New cmn.clsComboList(11, "不明"))
+        ar.Add(New cmn.clsComboList(15, "不明"))
 
         Return ar
     End Function
