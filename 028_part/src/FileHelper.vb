@@ -26,6 +26,7 @@ Public Class FileHelper
             Throw ex
         Finally
             If Not IOFileStream Is Nothing Then
+                IOFileStream.Close()
                 IOFileStream = Nothing
             End If
         End Try
@@ -49,7 +50,7 @@ Public Class FileHelper
 
         Try
             Dim sDirPath As String = Path.GetDirectoryName(sFileName)
-            If Directory.Exists(sDirPath) = False Then Directory.CreateDirectory(sDirPath)
+            If Not String.IsNullOrEmpty(sDirPath) AndAlso Directory.Exists(sDirPath) = False Then Directory.CreateDirectory(sDirPath)
 
             If File.Exists(sFileName) = True Then
                 Dim sAttr As FileAttributes = File.GetAttributes(sFileName)
@@ -68,6 +69,7 @@ Public Class FileHelper
         Catch ex As Exception
             Throw ex
         Finally
+            If fs IsNot Nothing Then fs.Close()
             fs = Nothing
         End Try
     End Sub
