@@ -47,13 +47,17 @@ Public Class Frm_CTIcust
 
     Private Sub Frm_cust_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Dim sts As DialogResult
-        ' The default button is No. Closing goes ahead whatever the answer and whether the save
-        ' succeeds, since e.Cancel is never set.
+        ' The default button is No. Closing is cancelled when the answer is Yes and the save
+        ' does not succeed.
         If mod_flg = True Then
             sts = MessageBox.Show("表示されているデータには変更が加えられています。保存しますか？", "保存の確認", MessageBoxButtons.YesNo, MessageBoxIcon.None, MessageBoxDefaultButton.Button2)
             If sts = Windows.Forms.DialogResult.No Then
             Else
                 ue_update()
+                If mod_flg = True Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
         ' Only a hed parent gets the list. It is raised on every close, even when nothing was
@@ -152,6 +156,7 @@ Public Class Frm_CTIcust
     Private Sub ue_after_update()
         Select Case ParentFrm
             Case EnumParentFrm.menu
+                RowStatus = EnumRowStatus.update_row
             Case EnumParentFrm.hed
                 ' After the first save the row becomes update_row, so the next save reuses the
                 ' number instead of requesting another.
