@@ -214,6 +214,7 @@ Public Class Frm_taiou_search
             Exit Sub
         End If
 
+        Try
         Using command As OleDbCommand = New OleDbCommand()
 
             command.Connection = cn_DB
@@ -364,6 +365,7 @@ Public Class Frm_taiou_search
 
             End Using
         End Using
+        Finally
 
         ' DBのコネクション切断処理
         If cn_DB.State = ConnectionState.Open Then
@@ -371,6 +373,7 @@ Public Class Frm_taiou_search
         End If
 
         Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 
