@@ -607,8 +607,8 @@ Partial Public Class Uct_CTIcust_main
         Try
             '選択されたアイテムのテキストを取得
             Dim selectedIndex As Integer = CType(CType(sender, ToolStripMenuItem).Text.Split(" "c)(0), Integer)
-            ' Part 2 of the space split is the name only up to its first space.
-            txt_customer_name.Text = CType(sender, ToolStripMenuItem).Text.Split(" "c)(2)
+            ' Part 2 of the split, limited to three parts, is the whole name, spaces included.
+            txt_customer_name.Text = CType(sender, ToolStripMenuItem).Text.Split(New Char() {" "c}, 3)(2)
             txt_Customer_tel.Text = TelData(0, selectedIndex)
             txt_Customer_name2.Text = TelData(1, selectedIndex)
             txt_Customer_zip.Text = TelData(2, selectedIndex)
@@ -644,7 +644,7 @@ Partial Public Class Uct_CTIcust_main
         txt_Customer_add3.Text = add3
 
         ' The result is not used, and a match only offers to open the existing customer.
-        DoubleCheckCust(tel)
+        DoubleCheckCust(Replace(tel, "-", ""))
 
     End Sub
     Dim ime As New cmn.AwKana
@@ -1063,7 +1063,7 @@ Partial Public Class Uct_CTIcust_main
     Dim m_CityList(2, 2000) As String               ' 市区町村リスト (index,key)
     ''' <summary>
     ''' Rows are 0 zip, 1 town, 2 ken, 3 city, 4 chome_banti. Get_Town resizes the list to one
-    ''' column more than the match count.
+    ''' column per match.
     ''' </summary>
     Dim m_TownList(4, 2000) As String               ' 町域リスト (index,key)
 
@@ -1091,7 +1091,7 @@ Partial Public Class Uct_CTIcust_main
             End If
         Next
         ' Get_City and Get_Town search with m_TelNo, so Get_ken must run before them.
-        m_TelNo = Trim(txt_Customer_tel.Text)
+        m_TelNo = Trim(m_TelNo)
 
         '== 辞書検索 ==
         CntKen = m_ZipObj.FindKen(m_TelNo, CBool(True), CBool(p_Option))
@@ -1192,8 +1192,8 @@ Partial Public Class Uct_CTIcust_main
         CntKen = m_ZipObj.FindTown(m_TelNo, CBool(True), p_Ken, p_Option <> 0)
 
         If CntKen > 0 Then
-            ' Sized CntKen + 1 columns, so 3 towns give GetLength(1) = 4.
-            ReDim m_TownList(4, CntKen)
+            ' Sized CntKen columns, so 3 towns give GetLength(1) = 3.
+            ReDim m_TownList(4, CntKen - 1)
             Dim CmItem As New List(Of ToolStripMenuItem)
             For Cnt_Line = 0 To CntKen - 1
                 '  zip,town,city,ken,大字・通称
@@ -1317,6 +1317,7 @@ Partial Public Class Uct_CTIcust_main
                         If m_TownList.GetLength(1) = 1 Then
                             If cm_town.Items.Count > 0 Then
                                 txt_Customer_add3.Text = cm_town.Items(0).Text.Split(" "c)(2)
+                                is_town = cm_town.Items(0).Text.Split(" "c)(0)
                                 txt_Customer_zip.Text = Trim(m_TownList(0, CInt(is_town)))
                                 txt_Customer_add3.Select(txt_Customer_add3.Text.Length, 0)
                             End If
@@ -1456,7 +1457,7 @@ Partial Public Class Uct_CTIcust_main
         End If
 
         '描画するフォントを決定する 
-        Dim font As New Font(txt, cmb.Font.Size)
+        Dim font As New Font(cmb.Font.FontFamily, cmb.Font.Size)
         Dim ofontBrush As SolidBrush
         Try
 

@@ -91,6 +91,29 @@ Public Class CtiClientTest
     End Sub
 
     <Fact>
+    Public Sub ANewCallersCityWithOneTownFillsTheTownAndItsPostalCode()
+        GallaNo.DBEZip.ZipDB.DicFolder = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Tel辞書", "市外市内局番・郵便番号辞書")
+        Dim messages = Dialogs.CollectMessages()
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Using cti As New Frm_Cti With {.is_num = "06-4444-0001"}
+            cti.SetValue(Gloval())
+            cti.Show()
+            Dim uct = Find(Of Control)(cti, "Uct_cust_main1")
+            ' The address boxes' own handlers, as focusing them or pressing F4 in them runs them.
+            Dim handle = Sub(handler As String, e As EventArgs) uct.GetType().GetMethod(handler, flags).Invoke(uct, {uct.Controls.Find(handler.Substring(0, handler.LastIndexOf("_"c)), True)(0), e})
+            handle("txt_Customer_add1_GotFocus", EventArgs.Empty)
+            Assert.Equal("大阪府", Find(Of Control)(cti, "txt_Customer_add1").Text)
+            handle("txt_Customer_add2_GotFocus", EventArgs.Empty)
+            DirectCast(uct.GetType().GetProperty("cm_city", flags).GetValue(uct), ContextMenuStrip).Items(0).PerformClick()
+            Assert.Equal("大阪市中央区", Find(Of Control)(cti, "txt_Customer_add2").Text)
+            ' 大阪市中央区 has the one town 北浜 (541-0041).
+            handle("txt_Customer_add3_KeyDown", New KeyEventArgs(Keys.F4))
+            Assert.Equal("北浜", Find(Of Control)(cti, "txt_Customer_add3").Text)
+            Assert.Equal("5410041", Find(Of Control)(cti, "txt_Customer_zip").Text.Replace("-", ""))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AnAttachedFileIsStoredAndReadBack()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "添付テスト.txt")
         IO.File.WriteAllText(file, "attached contents")
