@@ -130,7 +130,7 @@ Public Class frmpreview
     ''' returns False.
     ''' </summary>
     Private Function ue_print() As Boolean
-        ue_print = True
+        ue_print = False
 
         Dim prn_name As String
 
@@ -263,7 +263,7 @@ Public Class frmpreview
 
 
         'エクセル作成
-        CellReport1.Report.SaveAs(s_fileName, ExcelVersion.Version2003)
+        CellReport1.Report.SaveAs(System.IO.Path.ChangeExtension(s_fileName, ".xls"), ExcelVersion.Version2003)
 
 
         ' The two arrays are parallel. Index i names the column for value i and must follow the
