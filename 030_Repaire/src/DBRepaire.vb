@@ -7,9 +7,9 @@ Public Class DBRepaire
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Me.Cursor = Cursors.WaitCursor
-        Dim cn As SqlConnection
+        Dim cn As SqlConnection = Nothing
         Dim cm As SqlCommand
-        Dim dr As SqlDataReader
+        Dim dr As SqlDataReader = Nothing
         Dim sql As String
         Dim strServername As String = ".\SYNEMEX"
         Dim ConnectionString As String
@@ -41,8 +41,8 @@ Public Class DBRepaire
             Loop
             dr.Close()
 
-            ' Reached only when every earlier step succeeds; after an exception the database stays
-            ' single-user.
+            ' Reached only when every earlier step succeeds; after an exception the Finally block
+            ' restores multi-user mode.
             sql = "ALTER DATABASE TAKUHAI2008 SET MULTI_USER"
             cm = New SqlCommand(sql, cn)
             cm.ExecuteNonQuery()
@@ -53,6 +53,18 @@ Public Class DBRepaire
             MessageBox.Show(ex.Message)
             Me.Cursor = Cursors.Default
             Exit Sub
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            If cn IsNot Nothing Then
+                If cn.State = System.Data.ConnectionState.Open Then
+                    Try
+                        cm = New SqlCommand("ALTER DATABASE TAKUHAI2008 SET MULTI_USER", cn)
+                        cm.ExecuteNonQuery()
+                    Catch
+                    End Try
+                End If
+                cn.Close()
+            End If
         End Try
         Me.Cursor = Cursors.Default
         MessageBox.Show("完了しました")
