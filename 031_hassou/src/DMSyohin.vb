@@ -139,7 +139,8 @@ Public Class DMSyohin
                 End If
             Next
             ' A saved default that is not among the listed types falls back to the first entry.
-            If DentypeList.IndexOf(ClsGloval.gs_inidenpyo) < 0 Then
+            If DentypeList.Count = 0 Then
+            ElseIf DentypeList.IndexOf(ClsGloval.gs_inidenpyo) < 0 Then
                 cbo_dentype.SelectedIndex = 0
             Else
                 cbo_dentype.SelectedIndex = DentypeList.IndexOf(ClsGloval.gs_inidenpyo)
@@ -148,6 +149,9 @@ Public Class DMSyohin
         End If
     End Sub
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+        If cbo_dentype.SelectedIndex < 0 OrElse cbo_dentype.SelectedIndex >= DentypeList.Count Then
+            Exit Sub
+        End If
         Dim dentype As String = DentypeList(cbo_dentype.SelectedIndex)
         ' The checks run in this order and each one exits before anything is saved. For example,
         ' 340 is refused here as a sticker type.

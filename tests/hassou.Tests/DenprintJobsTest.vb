@@ -27,6 +27,28 @@ Public Class DenprintJobsTest
     End Sub
 
     <Fact>
+    Public Sub DmPrintWithNoSlipTypeListedDoesNotFail()
+        SlipPrintTest.Order("369", 36901, "101", "DM NONE")
+        Db.Exec("DELETE FROM User_DenType WHERE company_cd = '369'")
+        Dim failure As Exception = Nothing
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(o, a) failure = a.Exception
+        AddHandler Application.ThreadException, onError
+        Dim messages = Dialogs.CollectMessages()
+        Using form = SlipPrintTest.Open("369", "0")
+            Ui.OnShown("DMSyohin", Sub(dm)
+                                       Try
+                                           Ui.Press(dm, "Button5")
+                                       Finally
+                                           dm.Close()
+                                       End Try
+                                   End Sub)
+            Ui.Press(form, "Button1")
+        End Using
+        RemoveHandler Application.ThreadException, onError
+        If failure IsNot Nothing Then Throw failure
+    End Sub
+
+    <Fact>
     Public Sub CountDoubleClickListsTheSlipsOfThatWishDate()
         SlipPrintTest.Order("321", 32101, "101", "KIBO A")
         Dim kibo = Date.Today.AddDays(3)
