@@ -120,6 +120,24 @@ Public Class ListTest
         End Using
     End Sub
 
+    <Fact>
+    Public Sub LandscapeDeliveryNoteShowsTheSecondAddressLine()
+        SlipPrintTest.Order("366", 36601, "101", "YOKO TODOKE")
+        Db.Exec("UPDATE Buy_detail SET Customer_add2 = N'梅田ビル5F' WHERE company_cd = '366'")
+        Db.Exec("DELETE FROM m_syohin WHERE company_cd = '366'")
+        Db.Exec("INSERT INTO m_syohin (syohin_cd, syohin_name, tanka, company_cd) VALUES ('A1', N'APPLE', 1200, '366')")
+        Using form As New hassou.FrmListPreview
+            form.list_name = "nohinyoko"
+            form.w_title = "納品書印刷"
+            form.denno = 36601
+            form.dt = Date.Today
+            form.SetValue(Ui.Glovals("366"))
+            form.Show()
+            Application.DoEvents()
+            Assert.Contains(Ui.Shown(form).Rows.Cast(Of DataRow), Function(r) r("todoke_add2").Equals("梅田ビル5F"))
+        End Using
+    End Sub
+
     ''' <summary>The list the caller's print button opens: its rows, then printed.</summary>
     Friend Shared Function ListOpenedBy(form As Form, expected As String) As DataTable
         Dim rows As DataTable = Nothing
