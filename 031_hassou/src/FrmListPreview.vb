@@ -708,6 +708,7 @@ Partial Public Class FrmListPreview
         Me.is_biko2 = ofrm_biko.is_biko2
         Me.is_biko3 = ofrm_biko.is_biko3
         Me.is_biko4 = ofrm_biko.is_biko4
+        ofrm_biko.Dispose()
         Call UpdTempBiko()
         Call ue_preview()
     End Sub
@@ -769,6 +770,7 @@ Partial Public Class FrmListPreview
         Me.is_biko3 = ofrm.is_biko3
         Me.is_biko4 = ofrm.is_biko4
         Me.ii_atena = ofrm.ii_atena
+        ofrm.Dispose()
         Call UpdTempBiko()
         Call ue_preview()
     End Sub
