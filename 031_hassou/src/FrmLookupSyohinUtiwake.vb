@@ -528,6 +528,9 @@ Partial Public Class FrmLookupSyohinUtiwake
             Return
         End If
         Dim idx As Integer = fps_list2.ActiveRowIndex
+        If idx >= fps_list2.RowCount - 1 Then
+            Return
+        End If
         Dim num As Integer
         ' With one data row plus the totals row, both are removed. The grid becomes empty and the
         ' next add rebuilds the totals row. Otherwise only the active row goes.
@@ -568,8 +571,8 @@ Partial Public Class FrmLookupSyohinUtiwake
         ' grid the upper bound is -2, no rows are returned, and c_utis stays empty.
         For row As Integer = 0 To fps_list2.RowCount - 2
             Dim utiwake = New cls.buy_detail_utiwake
-            utiwake.syohin_id = fps_list2.Cells(row, 0).Value.ToString()
-            utiwake.syohin_name = fps_list2.Cells(row, 1).Value.ToString()
+            utiwake.syohin_id = Convert.ToString(fps_list2.Cells(row, 0).Value)
+            utiwake.syohin_name = Convert.ToString(fps_list2.Cells(row, 1).Value)
             If fps_list2.Cells(row, 2).Value Is Nothing Then
                 utiwake.tani = ""
             Else
