@@ -89,9 +89,9 @@ Partial Public Class FrmLookupUketukeEntry
             ' shown to the user.
             MessageBox.Show("データ出力に失敗しました。" & vbCrLf & ex.Message)
             Return
+        Finally
+            frm.Dispose()
         End Try
-
-        frm.Dispose()
     End Sub
 
 End Class
