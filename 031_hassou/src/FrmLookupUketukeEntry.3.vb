@@ -112,10 +112,8 @@ Partial Public Class FrmLookupUketukeEntry
             htm.Text = fps_list.ColumnHeader.Cells(0, i).Text
 
             Try
-                ' Header text not found in tags gives index -1, and a missing or short list
-                ' throws; the catch leaves the item unchecked, so the menu can disagree with a
-                ' column that is still shown.
-                If vis(Array.IndexOf(tags, htm.Text)).ToLower = "true" Then
+                ' The item shows whether the column is visible now.
+                If fps_list.Columns(i).Visible Then
                     htm.Checked = True
                 Else
                     htm.Checked = False
@@ -241,7 +239,7 @@ Partial Public Class FrmLookupUketukeEntry
 
             Select Case Me.ActiveControl.GetType().Name
 
-                Case "TextBox"
+                Case "TextBox", "ExTextBox"
                     DirectCast(Me.ActiveControl, TextBox).SelectAll()
                 Case "ComboBox"
                     DirectCast(Me.ActiveControl, ComboBox).SelectAll()
