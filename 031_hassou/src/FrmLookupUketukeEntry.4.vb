@@ -302,6 +302,7 @@ Partial Public Class FrmLookupUketukeEntry
             Exit Sub
         End If
 
+        Try
         Using s_cmd As New System.Data.OleDb.OleDbCommand
             s_cmd.Connection = cn
             cn.Open()
@@ -402,6 +403,7 @@ Partial Public Class FrmLookupUketukeEntry
                 End If
             End Using
         End Using
+        Finally
 
         If cn.State = ConnectionState.Open Then
             cn.Close()
@@ -409,6 +411,7 @@ Partial Public Class FrmLookupUketukeEntry
 
         fp_list.ResumeLayout(True)          ' //2021/05/12 画像チラつき対応
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
 End Class
