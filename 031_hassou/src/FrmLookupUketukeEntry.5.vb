@@ -292,7 +292,7 @@ Partial Public Class FrmLookupUketukeEntry
                 If renzokuflg = False Then
                     ue_select(e.Row, e.Column)
                 Else
-                    If fps_list.Cells(e.Row, 0).Value = Nothing Then
+                    If fps_list.Cells(e.Row, 0).Value Is Nothing Then
                     Else
                         Dim strb As cls.str_buy = New cls.str_buy
                         strb.Denno = fps_list.Cells(e.Row, 17).Value.ToString
@@ -348,7 +348,7 @@ Partial Public Class FrmLookupUketukeEntry
             Else
                 If My.Computer.Keyboard.CtrlKeyDown = True Then
                     If e.Button = MouseButtons.Right Then
-                        cms_header.Show(New Point(e.X, e.Y))
+                        cms_header.Show(fp_list, New Point(e.X, e.Y))
 
                     End If
                 End If

@@ -295,6 +295,22 @@ Public Class UketukeTest
         IO.File.Delete(file)
     End Sub
 
+    ''' <summary>続けて修正モード: a line ticked and then unticked again is not among the orders the sequence opens.</summary>
+    <Fact>
+    Public Sub UntickedOrderLeavesTheSequence()
+        Using form = SearchList("367", "RZ367")
+            Dim messages = Dialogs.CollectMessages()
+            Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+            DirectCast(form.GetType().GetProperty("続けて修正モードToolStripMenuItem", flags).GetValue(form), ToolStripMenuItem).PerformClick()
+            Dim spread = Ui.Find(Of FpSpread)(form, "fp_list")
+            Ui.ClickCell(spread, 0, 0)
+            Ui.ClickCell(spread, 0, 0)
+            Assert.Empty(DirectCast(form.GetType().GetField("CheckSortList", flags).GetValue(form), List(Of cls.str_buy)))
+            Ui.Press(form, "cb_renzoku")
+            Assert.Contains("修正する注文書が一件も選択されていません。", messages)
+        End Using
+    End Sub
+
     ''' <summary>The fee is the prefecture's band for the line's weight (unit weight x quantity); the amount is quantity x unit price; the footer sums amounts and fees.</summary>
     <Fact>
     Public Sub ShippingFeeFollowsTheWeightBandOfThePrefecture()
