@@ -32,7 +32,7 @@ Partial Public Class FrmLookupUketukeEntry
         rtn = rtn & "seikyu.customer_add3 請求先住所2, seikyu.customer_name2 請求先様方会社名, " & vbCrLf
         rtn = rtn & "seikyu.customer_tel 請求先電話番号, seikyu.customer_fax 請求先FAX番号, " & vbCrLf
         rtn = rtn & "seikyu.customer_keitai 請求先携帯番号, seikyu.customer_email 請求先EMAIL, " & vbCrLf
-        rtn = rtn & "Todoke.cust_bunrui 請求先お客様分類, Buy_detail.syohin_id1 商品ID1, Buy_detail.syohin_name1 商品名1, " & vbCrLf
+        rtn = rtn & "seikyu.cust_bunrui 請求先お客様分類, Buy_detail.syohin_id1 商品ID1, Buy_detail.syohin_name1 商品名1, " & vbCrLf
         rtn = rtn & "ms1.hinsyu_cd 商品分類1, bun1.hinsyu_name 商品分類名1,  Buy_detail.Syohin_su1 数量1, " & vbCrLf
         rtn = rtn & "Buy_detail.syohin_tanka1 単価1, Buy_detail.syohin_amount1 金額1, " & vbCrLf
         rtn = rtn & "ms1.juryo 商品重量1, Buy_detail.Syohin_su1 * ms1.juryo 購入重量1," & vbCrLf

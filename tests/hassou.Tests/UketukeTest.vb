@@ -311,6 +311,23 @@ Public Class UketukeTest
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ExportGivesTheBillingCustomersClass()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xlsx")
+        Using form = SearchList("368", "EX368")
+            Db.Exec("UPDATE Customer SET cust_bunrui = CASE WHEN Customer_id = (SELECT seikyu_cd FROM Buy WHERE company_cd = @p0) THEN N'SEIKYU' ELSE N'TODOKE' END WHERE company_cd = @p0", "368")
+            Ui.OnShown("Frm_exportSelect", Sub(choice) Ui.Press(choice, "cb_ok"))
+            Dialogs.AnswerFileDialog(file)
+            Ui.Press(form, "cb_export")
+        End Using
+        Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+            Dim sheet = pkg.Workbook.Worksheets(1)
+            Dim col = Enumerable.Range(1, sheet.Dimension.Columns).First(Function(c) CStr(sheet.Cells(1, c).Value) = "請求先お客様分類")
+            Assert.Equal("SEIKYU", CStr(sheet.Cells(2, col).Value))
+        End Using
+        IO.File.Delete(file)
+    End Sub
+
     ''' <summary>The fee is the prefecture's band for the line's weight (unit weight x quantity); the amount is quantity x unit price; the footer sums amounts and fees.</summary>
     <Fact>
     Public Sub ShippingFeeFollowsTheWeightBandOfThePrefecture()
