@@ -245,6 +245,7 @@ Public Class Frm_PrintDenpyo_export
 
         ' On Cancel the box keeps its previous path.
         If saveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then
+            saveFileDialog1.Dispose()
             Exit Sub
         End If
         txt_perikan.Text = saveFileDialog1.FileName
@@ -261,6 +262,7 @@ Public Class Frm_PrintDenpyo_export
         saveFileDialog1.AddExtension = True
 
         If saveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then
+            saveFileDialog1.Dispose()
             Exit Sub
         End If
         txt_sollatec.Text = saveFileDialog1.FileName
@@ -277,6 +279,7 @@ Public Class Frm_PrintDenpyo_export
         saveFileDialog1.AddExtension = True
 
         If saveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then
+            saveFileDialog1.Dispose()
             Exit Sub
         End If
         txt_sagawa.Text = saveFileDialog1.FileName
@@ -293,6 +296,7 @@ Public Class Frm_PrintDenpyo_export
         saveFileDialog1.AddExtension = True
 
         If saveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then
+            saveFileDialog1.Dispose()
             Exit Sub
         End If
         txt_yupack.Text = saveFileDialog1.FileName
