@@ -289,6 +289,7 @@ Public Class Frm_PrintDenpyo_import
 
         'ダイアログを表示する
         If openFileDialog1.ShowDialog() = DialogResult.Cancel Then
+            openFileDialog1.Dispose()
             Exit Sub
         End If
 
@@ -316,6 +317,7 @@ Public Class Frm_PrintDenpyo_import
 
         'ダイアログを表示する
         If openFileDialog1.ShowDialog() = DialogResult.Cancel Then
+            openFileDialog1.Dispose()
             Exit Sub
         End If
 
@@ -342,6 +344,7 @@ Public Class Frm_PrintDenpyo_import
 
         'ダイアログを表示する
         If openFileDialog1.ShowDialog() = DialogResult.Cancel Then
+            openFileDialog1.Dispose()
             Exit Sub
         End If
 
@@ -368,6 +371,7 @@ Public Class Frm_PrintDenpyo_import
 
         'ダイアログを表示する
         If openFileDialog1.ShowDialog() = DialogResult.Cancel Then
+            openFileDialog1.Dispose()
             Exit Sub
         End If
 
