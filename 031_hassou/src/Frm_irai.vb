@@ -19,6 +19,7 @@ Public Class Frm_irai
     Private tags() As String    'インデックス
     Private wid() As String     '幅
     Private vis() As String     '可視区分
+    Private balloontip As GrapeCity.Win.Components.GcBalloonTip = Nothing    '優先度表示
 
 #Region "フォームのイベント処理"
     '閉じる時
@@ -26,6 +27,11 @@ Public Class Frm_irai
 
         '画面カラムの設定を取得
         Call ColumnConditionSave()
+
+        If balloontip IsNot Nothing Then
+            balloontip.Dispose()
+            balloontip = Nothing
+        End If
 
     End Sub
 
@@ -76,14 +82,15 @@ Public Class Frm_irai
             '表示状態を設定
             Try
                 ' If a header has no saved entry, IndexOf returns -1 and vis(-1) throws. The catch
-                ' leaves that item unchecked, which is also the result when no layout was ever
-                ' saved.
+                ' then takes the check state from the column's current visibility, which also
+                ' covers the case when no layout was ever saved.
                 If vis(Array.IndexOf(tags, NewToggleMenu.Text)).ToLower = "true" Then
                     NewToggleMenu.Checked = True
                 Else
                     NewToggleMenu.Checked = False
                 End If
             Catch ex As Exception
+                NewToggleMenu.Checked = fps_list.Columns(i).Visible
             End Try
 
             '選択イベント
@@ -351,6 +358,7 @@ Public Class Frm_irai
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
+        Try
         Using l_cm As New OleDbCommand
             l_cm.Connection = l_cn
             l_cn.Open()
@@ -438,12 +446,14 @@ Public Class Frm_irai
                 End If
             End Using
         End Using
-
+        Finally
         If l_cn.State = ConnectionState.Open Then
             l_cn.Close()
         End If
+        l_cn.Dispose()
 
         Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 
@@ -475,6 +485,8 @@ Public Class Frm_irai
 
         AddHandler returnForm.Add_After_Customer, AddressOf ue_detail_add_after
         Call returnForm.ShowDialog()
+        RemoveHandler returnForm.Add_After_Customer, AddressOf ue_detail_add_after
+        returnForm.Dispose()
 
     End Sub
     '追加から抜けたとき
@@ -636,7 +648,7 @@ Public Class Frm_irai
             If My.Computer.Keyboard.CtrlKeyDown = True Then
                 '右クリックされた場合にコンテキストメニューを表示
                 If e.Button = MouseButtons.Right Then
-                    cms_header.Show(New System.Drawing.Point(e.X, e.Y))
+                    cms_header.Show(fp_list, New System.Drawing.Point(e.X, e.Y))
                 End If
             End If
         End If
@@ -644,7 +656,11 @@ Public Class Frm_irai
     End Sub
 
     Private Sub ShowBalloonTip(ByVal row As Integer)
+        If balloontip IsNot Nothing Then
+            balloontip.Dispose()
+        End If
         Dim tip As GrapeCity.Win.Components.GcBalloonTip = New GrapeCity.Win.Components.GcBalloonTip
+        balloontip = tip
         Dim tipInfo As GrapeCity.Win.Components.BalloonTipInformation = New GrapeCity.Win.Components.BalloonTipInformation
         tipInfo.Caption = fps_list.Cells(row, 8).Value
         tipInfo.Text = fps_list.Cells(row, 9).Value
