@@ -16,9 +16,14 @@ Public Class Frm_irai_SealPrint
     ''' grid row being edited. It is set before the dialog opens and read in ue_detail_add_after.
     ''' </summary>
     Private selectrow As Integer? = Nothing
+    Private balloonTip As GrapeCity.Win.Components.GcBalloonTip = Nothing
 
     Private Sub Frm_irai_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         ColumnConditionSave()
+        If balloonTip IsNot Nothing Then
+            balloonTip.Dispose()
+            balloonTip = Nothing
+        End If
     End Sub
     Private Sub Frm_irai_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         ' ColumnConditionSet must come before CreateHeader, which reads tags and vis to set the
@@ -43,9 +48,8 @@ Public Class Frm_irai_SealPrint
             item.Text = fps_list.ColumnHeader.Cells(0, c).Text
 
             Try
-                ' When the header text is not among the saved names, IndexOf gives -1 and the
-                ' lookup throws. The item then stays unchecked even if the column is shown.
-                If vis(Array.IndexOf(tags, item.Text)).ToLower = "true" Then
+                ' The item shows whether the column is visible now.
+                If fps_list.Columns(c).Visible Then
                     item.Checked = True
                 Else
                     item.Checked = False
@@ -315,6 +319,7 @@ Public Class Frm_irai_SealPrint
         End If
 
         '接続文字列に書かれた設定を使用してデータベースに接続
+        Try
         Using sqlComm As New OleDb.OleDbCommand
 
             sqlComm.Connection = sqlconect
@@ -402,10 +407,13 @@ Public Class Frm_irai_SealPrint
                 End If
             End Using
         End Using
+        Finally
         If sqlconect.State = ConnectionState.Open Then
             sqlconect.Close()
         End If
+        sqlconect.Dispose()
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     ''' <summary>
@@ -431,6 +439,7 @@ Public Class Frm_irai_SealPrint
         frm.CustKbn = EnumCustomerKbn.Irai
         AddHandler frm.Add_After_Customer, New Frm_cust.Add_After_CustomerEventHandler(AddressOf ue_detail_add_after)
         frm.ShowDialog()
+        frm.Dispose()
 
     End Sub
 
@@ -578,7 +587,7 @@ Public Class Frm_irai_SealPrint
             If tags Is Nothing Then Exit Sub
             If My.Computer.Keyboard.CtrlKeyDown Then
                 If e.Button = Windows.Forms.MouseButtons.Right Then
-                    cms_header.Show(New Point(e.X, e.Y))
+                    cms_header.Show(fp_list, New Point(e.X, e.Y))
                 End If
             End If
 
@@ -589,7 +598,9 @@ Public Class Frm_irai_SealPrint
 
     Private Sub ShowBalloonTip(ByVal row As Integer)
         'バルーンチップ
+        If balloonTip IsNot Nothing Then balloonTip.Dispose()
         Dim B As New GrapeCity.Win.Components.GcBalloonTip
+        balloonTip = B
 
         Dim info As New GrapeCity.Win.Components.BalloonTipInformation
         info.Caption = fps_list.Cells(row, 8).Value
