@@ -32,7 +32,12 @@ Public Class Frm_sakusei_kanryo
         Me.lbl_memo.Text = ""
         Me.lbl_todoke.Text = ""
         Me.lbl_tyui.Text = ""
+        Dim lo_old(Me.pnl_syolist.Controls.Count - 1) As Control
+        Me.pnl_syolist.Controls.CopyTo(lo_old, 0)
         Me.pnl_syolist.Controls.Clear()
+        For Each lo_ctl As Control In lo_old
+            lo_ctl.Dispose()
+        Next
 
     End Sub
     ''' <summary>
