@@ -35,6 +35,7 @@ Public Class Frm_todoke
     Dim tags() As String
     Dim wid() As String
     Dim vis() As String
+    Private bt_balloon As GrapeCity.Win.Components.GcBalloonTip = Nothing
 #End Region
 
     Private Sub Frm_todoke_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
@@ -70,9 +71,8 @@ Public Class Frm_todoke
             Dim Strip As New ToolStripMenuItem
             Strip.Text = fps_list.ColumnHeader.Cells(0, cnt).Text
             Try
-                ' A header missing from the saved list gives IndexOf -1, the indexer throws, and
-                ' the item stays unchecked.
-                If vis(Array.IndexOf(tags, Strip.Text)).ToLower = "true" Then
+                ' The item shows whether the column is visible now.
+                If fps_list.Columns(cnt).Visible Then
                     Strip.Checked = True
                 Else
                     Strip.Checked = False
@@ -363,6 +363,7 @@ Public Class Frm_todoke
             Exit Sub
         End If
 
+        Try
         Using ocm As New System.Data.OleDb.OleDbCommand
             ocm.Connection = SelectCon
 
@@ -453,12 +454,14 @@ Public Class Frm_todoke
                 End If
             End Using
         End Using
-
+        Finally
         If SelectCon.State = ConnectionState.Open Then
             SelectCon.Close()
         End If
+        SelectCon.Dispose()
 
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 #End Region
 
@@ -492,6 +495,8 @@ Public Class Frm_todoke
         frm.CustKbn = kihon.EnumCustomerKbn.Todoke
         AddHandler frm.Add_After_Customer, AddressOf ue_detail_add_after
         frm.ShowDialog()
+        RemoveHandler frm.Add_After_Customer, AddressOf ue_detail_add_after
+        frm.Dispose()
     End Sub
 #End Region
 
@@ -530,7 +535,7 @@ Public Class Frm_todoke
                 lcount += 1
             Next
 
-            fps_list.ActiveRowIndex = lcount
+            fps_list.ActiveRowIndex = lcount - 1
             fp_list.ShowActiveCell(FarPoint.Win.Spread.VerticalPosition.Top, FarPoint.Win.Spread.HorizontalPosition.Left)                  'アクティブセル位置へスクロール
 
             '組合わせテーブルに反映
@@ -1438,9 +1443,9 @@ Public Class Frm_todoke
                 str3.ukemm = joken.UketukeMonth                     '受付日付月
                 str3.ukedd = joken.UketukeDay                       '受付日付日
             Else
-                str3.ukeyy = Convert.ToDateTime(buydetail.den_toroku_dt).Year.ToString("0000")           '受付日付年
-                str3.ukemm = Convert.ToDateTime(buydetail.den_toroku_dt).Month.ToString("00")            '受付日付月
-                str3.ukedd = Convert.ToDateTime(buydetail.den_toroku_dt).Day.ToString("00")              '受付日付日
+                str3.ukeyy = Convert.ToDateTime(buy.den_toroku_dt).Year.ToString("0000")           '受付日付年
+                str3.ukemm = Convert.ToDateTime(buy.den_toroku_dt).Month.ToString("00")            '受付日付月
+                str3.ukedd = Convert.ToDateTime(buy.den_toroku_dt).Day.ToString("00")              '受付日付日
             End If
         End If
 
@@ -1641,7 +1646,7 @@ Public Class Frm_todoke
                 End If
 
             Case 6
-                Dim dosyohincd As String = fps_list.Cells(e.Row, 11).Value
+                Dim dosyohincd As String = fps_list.Cells(e.Row, 12).Value
                 ' Tells Select_Syohin which row receives the chosen product.
                 selectrow = e.Row
                 Dim frm As New PremiumCmnForm.Frm_lookup_syohin
@@ -1729,7 +1734,7 @@ Public Class Frm_todoke
             ' Ctrl plus right-click on a header opens the column menu.
             If My.Computer.Keyboard.CtrlKeyDown Then
                 If e.Button = System.Windows.Forms.MouseButtons.Right Then
-                    cms_header.Show(New System.Drawing.Point(e.X, e.Y))
+                    cms_header.Show(fp_list, New System.Drawing.Point(e.X, e.Y))
                 End If
             End If
         ElseIf e.RowHeader Then
@@ -1873,6 +1878,7 @@ Public Class Frm_todoke
                 lbl_syohin.Text = lbx_syohin.Text
             ElseIf yusen_flg Then
                 GetSyohin(False)
+                Exit Sub
             Else
                 lbx_syohin.SelectedIndex = 0
             End If
@@ -2153,7 +2159,8 @@ Public Class Frm_todoke
         ' 吹き出しの作成
         Dim info As New GrapeCity.Win.Components.BalloonTipInformation()
 
-        Dim bt As New GrapeCity.Win.Components.GcBalloonTip
+        If bt_balloon Is Nothing Then bt_balloon = New GrapeCity.Win.Components.GcBalloonTip(Me.components)
+        Dim bt As GrapeCity.Win.Components.GcBalloonTip = bt_balloon
         ' タイトルの設定（任意）
         info.Caption = fps_list.Cells(row, 17).Value
         ' メッセージの設定
