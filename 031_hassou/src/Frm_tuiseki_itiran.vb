@@ -42,6 +42,7 @@ Public Class Frm_tuiseki_itiran
 
         '終了時終了時の列幅、表示非表示を保存
         ColumnConditionSave()
+        RemoveHandler My.Computer.Network.NetworkAvailabilityChanged, AddressOf Network_NetworkAvailabilityChanged
 
     End Sub
 
@@ -153,7 +154,7 @@ Public Class Frm_tuiseki_itiran
 
 
             Try
-                If vis(Array.IndexOf(tags, menuItem.Text)).ToLower = "true" Then
+                If fps_list.Columns(i).Visible Then
                     menuItem.Checked = True
                 Else
                     menuItem.Checked = False
@@ -428,7 +429,8 @@ Public Class Frm_tuiseki_itiran
                         End If
                     End If
                 Case "4" '摘要
-                    ls = cbo_tekiyo.Text.Replace("'", "''")
+                    Dim li_tekiyo As Integer = cbo_tekiyo.FindStringExact(cbo_tekiyo.Text)
+                    ls = If(li_tekiyo >= 0, TekiyoList(li_tekiyo), cbo_tekiyo.Text).Replace("'", "''")
 
                     If ls <> "" Then
                         If is_custkbn = "2" Then
@@ -970,7 +972,7 @@ Public Class Frm_tuiseki_itiran
             If My.Computer.Keyboard.CtrlKeyDown Then
                 '右クリック
                 If e.Button = MouseButtons.Right Then
-                    cms_header.Show(New Point(e.X, e.Y))
+                    cms_header.Show(fp_list, New Point(e.X, e.Y))
                 End If
             End If
         Else

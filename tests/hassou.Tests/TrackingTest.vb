@@ -64,4 +64,28 @@ Public Class TrackingTest
         Assert.Empty(messages)
     End Sub
 
+    ''' <summary>送り状追跡一覧 by 届け先 and 摘要: the summary chosen in the list finds the lines that carry its code.</summary>
+    <Fact>
+    Public Sub TekiyoChosenInTheListFindsItsLines()
+        SlipPrintTest.Order("375", 37501, "101", "TEKIYO TODOKE")
+        Db.Exec("INSERT INTO Buy_detail (company_cd, Denno, den_toroku_dt, row_no, sort_no, dentype, Customer_id, Customer_name, syohin_name1, Syohin_su1, print_flg) VALUES ('375', 37501, @p0, 2, 2, 101, 3, N'OTHER TODOKE', N'APPLE', 1, '0')", Date.Today)
+        Db.Exec("UPDATE Buy_detail SET tekiyo_cd = CASE row_no WHEN 1 THEN '01' ELSE '02' END WHERE company_cd = '375'")
+        Db.Exec("DELETE FROM m_tekiyo WHERE company_cd = '375'")
+        Db.Exec("INSERT INTO m_tekiyo (tekiyo_cd, tekiyo_name, use_flg, company_cd) VALUES ('01', N'お中元', '1', '375'), ('02', N'お歳暮', '1', '375')")
+        Dim messages = Dialogs.CollectMessages()
+        Using form As New hassou.Frm_tuiseki_itiran
+            form.SetValue(Ui.Glovals("375"))
+            form.Show()
+            Application.DoEvents()
+            Ui.Find(Of RadioButton)(form, "rb_todoke").Checked = True
+            Ui.Find(Of RadioButton)(form, "rb4").Checked = True
+            Ui.Find(Of ComboBox)(form, "cbo_tekiyo").SelectedIndex = 1
+            Ui.Press(form, "cb_search")
+            Dim sheet = Ui.Find(Of FpSpread)(form, "fp_list").ActiveSheet
+            Assert.Equal(1, sheet.RowCount)
+            Assert.Equal("TEKIYO TODOKE", sheet.Cells(0, 3).Text)
+        End Using
+        Assert.Empty(messages)
+    End Sub
+
 End Class
