@@ -324,6 +324,8 @@ Partial Public Class frm_uketuke
                 ' called once per dialog.
                 AddHandler f.Add_After_Customer, AddressOf AddIraicustomer
                 f.ShowDialog()
+                RemoveHandler f.Add_After_Customer, AddressOf AddIraicustomer
+                f.Dispose()
             Case "cb_new"
                 ue_header_new((Nothing), CType(Nothing, OleDb.OleDbTransaction))
 
