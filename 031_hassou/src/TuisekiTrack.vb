@@ -252,6 +252,7 @@ Public Class TuisekiTrack
                                 Case Else
                                     If denno = "" And rowindex <= 1 Then
                                         WebBrowser1.Document.All.Item("requestNo2").InnerText = "123456789012"
+                                        CurrentRecord = CurrentRecord + 1
                                         Exit For
                                     End If
                                     WebBrowser1.Document.All.Item("requestNo" & rowindex.ToString).InnerText = denno
@@ -293,7 +294,7 @@ Public Class TuisekiTrack
                 submitbtn = True
             End If
         Catch ex As Exception
-
+            If submitbtn = True Then RaiseEvent TrackComplete(ListKekka)
         End Try
 
     End Sub
