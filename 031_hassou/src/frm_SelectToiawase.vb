@@ -185,6 +185,7 @@ Public Class frm_SelectToiawase
         cls_list.ShowDialog()
 
         If cls_list.ib_rt = False Then
+            cls_list.Dispose()
             Return False
         End If
 
