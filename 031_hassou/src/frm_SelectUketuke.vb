@@ -33,8 +33,13 @@ Public Class frm_SelectUketuke
             Exit Sub
         End If
 
-        ' MaxLength 6 keeps this at most 999999; non-numeric text makes Convert throw.
-        ll_no = Convert.ToInt64(txt_ukeno.Text)
+        ' MaxLength 6 keeps this at most 999999; non-numeric text is rejected with a message.
+        If Not Long.TryParse(txt_ukeno.Text, ll_no) Then
+            MessageBox.Show("受付番号を入力してください。")
+            txt_ukeno.Select()
+            txt_ukeno.Focus()
+            Exit Sub
+        End If
 
         If wf_getKey(ll_no, ldt_dt) = False Then
             Exit Sub
@@ -198,8 +203,8 @@ Public Class frm_SelectUketuke
         Dim ldt_dt As Date
 
         ll_no = Convert.ToInt64((fps_list.Cells(e.Row, 0).Value))
-        ' Only the date part of the registration date is handed back; the time of day is dropped.
-        ldt_dt = Convert.ToDateTime((fps_list.Cells(e.Row, 3).Value)).Date()
+        ' The full registration date, time of day included, is handed back.
+        ldt_dt = Convert.ToDateTime((fps_list.Cells(e.Row, 3).Value))
 
         txt_ukeno.Text = ll_no.ToString()
 

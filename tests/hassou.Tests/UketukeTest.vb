@@ -403,4 +403,21 @@ Public Class UketukeTest
         End Using
     End Sub
 
+    ''' <summary>注文受付修正's number box: letters typed in and Enter are answered with a message, no order opens.</summary>
+    <Fact>
+    Public Sub LettersInTheOrderNumberAreRefused()
+        Dim messages = Dialogs.CollectMessages()
+        Using sel As New hassou.frm_SelectUketuke
+            sel.SetValue(Ui.Glovals("377"))
+            sel.Show()
+            Application.DoEvents()
+            Dim box = Ui.Find(Of Control)(sel, "txt_ukeno")
+            box.Focus()
+            box.Text = "12A"
+            GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box, {New KeyPressEventArgs(ChrW(13))})
+            Assert.False(sel.ib_rt)
+        End Using
+        Assert.Equal({"受付番号を入力してください。"}, messages)
+    End Sub
+
 End Class
