@@ -530,7 +530,7 @@ Partial Public Class frm_denprint
             End Using
 
         Catch ex As Exception
-
+            MessageBox.Show("データの取得に失敗しました。" & vbCrLf & ex.Message)
         End Try
 
         If MsSqlConnection.State = ConnectionState.Open Then
