@@ -380,7 +380,7 @@ Partial Public Class frm_denprint
             If Me.tags Is Nothing Then Exit Sub
             If My.Computer.Keyboard.CtrlKeyDown Then
                 If e.Button = Windows.Forms.MouseButtons.Right Then
-                    Dim pt As New Point(e.X, e.Y)
+                    Dim pt As Point = fp_list.PointToScreen(New Point(e.X, e.Y))
                     Me.cms_header.Show(pt)
 
 
@@ -438,8 +438,7 @@ Partial Public Class frm_denprint
                 ' Enter moves from column 0 to column 1, and from column 1 to column 0 of the next
                 ' row.
                 If rc = fps_list.RowCount - 1 And cc = 1 Then
-                    rc = rc + 1
-                    cc = 0
+                    Exit Sub
                 ElseIf cc = 1 Then
                     rc = rc + 1
                     cc = 0
