@@ -22,7 +22,8 @@ Partial Public Class frm_denprint
                         Dim dt As Date = Date.Parse(j.UketukeYear & "/" & j.UketukeMonth & "/" & j.UketukeDay)
                         buydetail.hasou_dt = dt.AddDays(Mod_variable.ClsGloval.gl_relativeday)
                     Catch ex As Exception
-
+                        MessageBox.Show(ex.Message)
+                        Return False
                     End Try
                 Else
                     buydetail.hasou_dt = Nothing
@@ -169,7 +170,7 @@ Partial Public Class frm_denprint
                 w1(49) = "商品合計金額"
                 w1(50) = "送料"
                 w1(51) = "クール区分"
-                w1(52) = "総合計金額" & vbTab
+                w1(52) = "総合計金額"
                 w1(53) = "発送予定日"
                 w1(54) = "配達希望日"
                 w1(55) = "配達希望時間"
@@ -308,8 +309,8 @@ Partial Public Class frm_denprint
         in_zip = cls.company_zip.Trim()
         c3 = cls.company_add1
         shipper = cls.company_add2
-        ineki_tel = cls.company_tel.Trim()
-        ineki_fax = cls.company_fax.Trim()
+        ineki_tel = If(cls.company_tel, "").Trim()
+        ineki_fax = If(cls.company_fax, "").Trim()
         bankaccount_name = cls.company_bankaccount_name
         bankaccount = cls.company_bankaccount_no
         daihyo = cls.daihyo_name
