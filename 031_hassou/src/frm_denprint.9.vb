@@ -396,14 +396,14 @@ Partial Public Class frm_denprint
             Return
         End If
         ' These fields are read without the Try fallback used for the other courier, so a Nothing
-        ' zip, tel or fax throws at Trim, and a Nothing company name throws at the length checks
-        ' below.
+        ' zip throws at Trim, and a Nothing company name throws at the length checks below. A
+        ' Nothing tel or fax becomes "".
         customername = clrecord.company_name
         customerzip = clrecord.company_zip.Trim
         customeradd1 = clrecord.company_add1
         customeradd2 = clrecord.company_add2
-        customertel = clrecord.company_tel.Trim
-        customerfax = clrecord.company_fax.Trim
+        customertel = If(clrecord.company_tel, "").Trim
+        customerfax = If(clrecord.company_fax, "").Trim
         customerbankname = clrecord.company_bankaccount_name
         customerbankno = clrecord.company_bankaccount_no
         achiname = clrecord.daihyo_name
