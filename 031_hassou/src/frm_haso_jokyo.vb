@@ -115,11 +115,11 @@ Public Class frm_haso_jokyo
         lsb_sql = CreateSQL(ldt_s, ldt_e)
 
 
+        fps_list.RowCount = 0
         ds = New DataSet
         'データ取得
         If MySqlSelect(lsb_sql.ToString, ds, True) = False Then Exit Sub
-        ' With an empty result the method returns before clearing, so the grid keeps the rows of
-        ' the previous search.
+        ' The grid is emptied before the query, so an empty or failed search leaves it empty.
         If ds.Tables(0).Rows.Count <= 0 Then Exit Sub
 
         fps_list.ActiveRowIndex = 0
@@ -491,8 +491,22 @@ Public Class frm_haso_jokyo
         Else
             frm.SyukeiKijun = EnumSyukeiKijun.Irainusi
         End If
-        frm.idt_s = CDate(txt_dts.Text)
-        frm.idt_e = CDate(txt_dte.Text)
+        Try
+            frm.idt_s = CDate(txt_dts.Text)
+        Catch ex As Exception
+            MessageBox.Show("日付の指定が正しくありません。")
+            txt_dts.Select()
+            frm.Dispose()
+            Exit Sub
+        End Try
+        Try
+            frm.idt_e = CDate(txt_dte.Text)
+        Catch ex As Exception
+            MessageBox.Show("日付の指定が正しくありません。")
+            txt_dte.Select()
+            frm.Dispose()
+            Exit Sub
+        End Try
         frm.ShowDialog()
         frm.Dispose()
     End Sub
@@ -527,6 +541,7 @@ Public Class frm_haso_jokyo
             fps_list.ActiveColumnIndex = 0
             ' Rows from the other mode are cleared so they never appear under the swapped headers.
             fps_list.RowCount = 0
+            If ds IsNot Nothing Then ds.Clear()
             fp_list.ResumeLayout()
         End If
     End Sub
@@ -545,6 +560,7 @@ Public Class frm_haso_jokyo
             fps_list.ActiveRowIndex = 0
             fps_list.ActiveColumnIndex = 0
             fps_list.RowCount = 0
+            If ds IsNot Nothing Then ds.Clear()
             fp_list.ResumeLayout()
         End If
     End Sub

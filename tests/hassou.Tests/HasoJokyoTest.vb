@@ -35,4 +35,29 @@ Public Class HasoJokyoTest
         Assert.Empty(messages)
     End Sub
 
+    ''' <summary>A search by sender over a period with no orders leaves the grid empty; 印刷 with an empty date box says so.</summary>
+    <Fact>
+    Public Sub EmptySearchClearsTheGridAndPrintChecksTheDates()
+        SlipPrintTest.Order("376", 37601, "101", "JOKYO KARA")
+        Db.Exec("DELETE FROM m_syohin WHERE company_cd = '376'")
+        Db.Exec("INSERT INTO m_syohin (syohin_cd, syohin_name, tanka, company_cd) VALUES ('A1', N'りんご', 1200, '376')")
+        Dim messages = Dialogs.CollectMessages()
+        Using form As New hassou.frm_haso_jokyo
+            form.SetValue(Ui.Glovals("376"))
+            form.Show()
+            Application.DoEvents()
+            Dim sheet = Ui.Find(Of FpSpread)(form, "fp_list").ActiveSheet
+            Ui.Find(Of RadioButton)(form, "rb_irai").Checked = True
+            Ui.Press(form, "Button1")
+            Assert.NotEqual(0, sheet.RowCount)
+            Ui.Find(Of Control)(form, "txt_dts").Text = "2001/01/01"
+            Ui.Find(Of Control)(form, "txt_dte").Text = "2001/01/31"
+            Ui.Press(form, "Button1")
+            Assert.Equal(0, sheet.RowCount)
+            Ui.Find(Of Control)(form, "txt_dts").Text = ""
+            Ui.Press(form, "cb_print")
+        End Using
+        Assert.Equal({"日付の指定が正しくありません。"}, messages)
+    End Sub
+
 End Class
