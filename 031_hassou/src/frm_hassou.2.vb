@@ -175,6 +175,7 @@ Partial Public Class frm_hassou
         ' 文字列の描画
         Dim strRect As New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
         e.Graphics.DrawString(s, e.Font, br1, strRect, sft)
+        sft.Dispose()
 
 
         Dim gra As Graphics = e.Graphics
@@ -186,6 +187,7 @@ Partial Public Class frm_hassou
             gra = System.Drawing.Graphics.FromHwnd(tabctrl.Handle)
             gra.FillRectangle(b, r.Right, r.Top, tabctrl.Width - r.Right, r.Height)
             gra.Dispose()
+            b.Dispose()
         End If
 
     End Sub
@@ -201,10 +203,8 @@ Partial Public Class frm_hassou
             ts.Text = fps_list.ColumnHeader.Cells(0, i).Text
             Try
 
-                ' IndexOf returns -1 when the header text is not among the saved tags, and vis(-1)
-                ' throws. The Catch then leaves the item unchecked, which also happens when the
-                ' settings could not be read.
-                If vis(Array.IndexOf(tags, ts.Text)).ToLower() = "true" Then
+                ' The item shows whether the column is visible now.
+                If fps_list.Columns(i).Visible Then
                     ts.Checked = True
                 Else
                     ts.Checked = False
