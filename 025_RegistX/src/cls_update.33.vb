@@ -134,7 +134,7 @@ Partial Public Class cls_update
         SQL &= "					'(' + REPLICATE('0', 7 - len(Buy.seikyu_cd)) + cast(Buy.seikyu_cd as nvarchar(7)) + ')'," & vbCrLf
         SQL &= "					isnull(Customer.Customer_name, '') + '　' + case isnull( Customer.keisyo, '' ) when '001' then '様' when '002' then '御中' when '003' then '先生' else '' end, " & vbCrLf
         SQL &= "					case  when len(Customer.Customer_zip) > 3 then '〒'+ left(Customer.Customer_zip, 3)+'-'+SUBSTRING(Customer.Customer_zip, 4, 4) else '〒'+ Customer.Customer_zip end,  " & vbCrLf
-        SQL &= "					Customer.Customer_add1 + Customer.Customer_add2, " & vbCrLf
+        SQL &= "					isnull(Customer.Customer_add1, '') + isnull(Customer.Customer_add2, ''), " & vbCrLf
         SQL &= "					Customer.Customer_add3,   " & vbCrLf
         SQL &= "					case @tel when '1' then 'TEL:' + isnull(Customer.Customer_tel, '') else '' end, " & vbCrLf
         SQL &= "					Customer.Customer_name2, " & vbCrLf
@@ -214,7 +214,7 @@ Partial Public Class cls_update
         SQL &= "					'(' + REPLICATE('0', 7 - len(Buy.seikyu_cd)) + cast(Buy.seikyu_cd as nvarchar(7)) + ')' H_8_3_SeikyuCd," & vbCrLf
         SQL &= "					isnull(Customer.Customer_name, '') + '　' + case isnull( Customer.keisyo, '' ) when '001' then '様' when '002' then '御中' when '003' then '先生' else '' end H_7_3_SeikyuName1, " & vbCrLf
         SQL &= "					case  when len(Customer.Customer_zip) > 3 then '〒'+ left(Customer.Customer_zip, 3)+'-'+SUBSTRING(Customer.Customer_zip, 4, 4) else '〒'+ Customer.Customer_zip end H_2_3_SeikyuZip,  " & vbCrLf
-        SQL &= "					Customer.Customer_add1 + Customer.Customer_add2 H_3_3_SeikyuAdd1, " & vbCrLf
+        SQL &= "					isnull(Customer.Customer_add1, '') + isnull(Customer.Customer_add2, '') H_3_3_SeikyuAdd1, " & vbCrLf
         SQL &= "					Customer.Customer_add3 H_4_3_SeikyuAdd2,  " & vbCrLf
         SQL &= "					case @tel when '1' then 'TEL:' + isnull(Customer.Customer_tel, '') else '' end H_9_3_SeikyuTel, " & vbCrLf
         SQL &= "					Customer.Customer_name2 H_5_3_SeikyuName2, " & vbCrLf
@@ -288,7 +288,7 @@ Partial Public Class cls_update
         SQL &= "					'(' + REPLICATE('0', 7 - len(Buy.seikyu_cd)) + cast(Buy.seikyu_cd as nvarchar(7)) + ')'," & vbCrLf
         SQL &= "					isnull(Customer.Customer_name, '') + '　' + case isnull( Customer.keisyo, '' ) when '001' then '様' when '002' then '御中' when '003' then '先生' else '' end, " & vbCrLf
         SQL &= "					case  when len(Customer.Customer_zip) > 3 then '〒'+ left(Customer.Customer_zip, 3)+'-'+SUBSTRING(Customer.Customer_zip, 4, 4) else '〒'+ Customer.Customer_zip end,  " & vbCrLf
-        SQL &= "					Customer.Customer_add1 + Customer.Customer_add2, " & vbCrLf
+        SQL &= "					isnull(Customer.Customer_add1, '') + isnull(Customer.Customer_add2, ''), " & vbCrLf
         SQL &= "					Customer.Customer_add3,   " & vbCrLf
         SQL &= "					case @tel when '1' then 'TEL:' + isnull(Customer.Customer_tel, '') else '' end, " & vbCrLf
         SQL &= "					Customer.Customer_name2, " & vbCrLf
