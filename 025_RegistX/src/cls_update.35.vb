@@ -131,7 +131,7 @@ Partial Public Class cls_update : Implements IDisposable
         strsql = strsql & "					'(' + REPLICATE('0', 7 - len(Buy.seikyu_cd)) + cast(Buy.seikyu_cd as nvarchar(7)) + ')'," & vbCrLf
         strsql = strsql & "					isnull(Customer.Customer_name, '') + '　' + case isnull( Customer.keisyo, '' ) when '001' then '様' when '002' then '御中' when '003' then '先生' else '' end, " & vbCrLf
         strsql = strsql & "					case  when len(Customer.Customer_zip) > 3 then '〒'+ left(Customer.Customer_zip, 3)+'-'+SUBSTRING(Customer.Customer_zip, 4, 4) else '〒'+ Customer.Customer_zip end,  " & vbCrLf
-        strsql = strsql & "					Customer.Customer_add1 + Customer.Customer_add2, " & vbCrLf
+        strsql = strsql & "					isnull(Customer.Customer_add1, '') + isnull(Customer.Customer_add2, ''), " & vbCrLf
         strsql = strsql & "					Customer.Customer_add3,   " & vbCrLf
         strsql = strsql & "					case @tel when '1' then 'TEL:' + isnull(Customer.Customer_tel, '') else '' end, " & vbCrLf
         strsql = strsql & "					Customer.Customer_name2, " & vbCrLf
@@ -218,7 +218,7 @@ Partial Public Class cls_update : Implements IDisposable
         strsql = strsql & "					'(' + REPLICATE('0', 7 - len(Buy.seikyu_cd)) + cast(Buy.seikyu_cd as nvarchar(7)) + ')' H_8_3_SeikyuCd," & vbCrLf
         strsql = strsql & "					isnull(Customer.Customer_name, '') + '　' + case isnull( Customer.keisyo, '' ) when '001' then '様' when '002' then '御中' when '003' then '先生' else '' end H_7_3_SeikyuName1, " & vbCrLf
         strsql = strsql & "					case  when len(Customer.Customer_zip) > 3 then '〒'+ left(Customer.Customer_zip, 3)+'-'+SUBSTRING(Customer.Customer_zip, 4, 4) else '〒'+ Customer.Customer_zip end H_2_3_SeikyuZip,  " & vbCrLf
-        strsql = strsql & "					Customer.Customer_add1 + Customer.Customer_add2 H_3_3_SeikyuAdd1, " & vbCrLf
+        strsql = strsql & "					isnull(Customer.Customer_add1, '') + isnull(Customer.Customer_add2, '') H_3_3_SeikyuAdd1, " & vbCrLf
         strsql = strsql & "					Customer.Customer_add3 H_4_3_SeikyuAdd2,  " & vbCrLf
         strsql = strsql & "					case @tel when '1' then 'TEL:' + isnull(Customer.Customer_tel, '') else '' end H_9_3_SeikyuTel, " & vbCrLf
         strsql = strsql & "					Customer.Customer_name2 H_5_3_SeikyuName2, " & vbCrLf
@@ -296,7 +296,7 @@ Partial Public Class cls_update : Implements IDisposable
         strsql = strsql & "					'(' + REPLICATE('0', 7 - len(Buy.seikyu_cd)) + cast(Buy.seikyu_cd as nvarchar(7)) + ')'," & vbCrLf
         strsql = strsql & "					isnull(Customer.Customer_name, '') + '　' + case isnull( Customer.keisyo, '' ) when '001' then '様' when '002' then '御中' when '003' then '先生' else '' end, " & vbCrLf
         strsql = strsql & "					case  when len(Customer.Customer_zip) > 3 then '〒'+ left(Customer.Customer_zip, 3)+'-'+SUBSTRING(Customer.Customer_zip, 4, 4) else '〒'+ Customer.Customer_zip end,  " & vbCrLf
-        strsql = strsql & "					Customer.Customer_add1 + Customer.Customer_add2, " & vbCrLf
+        strsql = strsql & "					isnull(Customer.Customer_add1, '') + isnull(Customer.Customer_add2, ''), " & vbCrLf
         strsql = strsql & "					Customer.Customer_add3,   " & vbCrLf
         strsql = strsql & "					case @tel when '1' then 'TEL:' + isnull(Customer.Customer_tel, '') else '' end, " & vbCrLf
         strsql = strsql & "					Customer.Customer_name2, " & vbCrLf
