@@ -1901,9 +1901,8 @@ Public Class uc_irai
                 m_TelNo = m_TelNo & Mid(BlankCheckValue(fps_list.Cells(0, 5).Value).ToString, iLoopIdx, 1)
             End If
         Next
-        ' m_TelNo is set from the trimmed phone text, replacing the digits gathered by the loop
-        ' above.
-        m_TelNo = Trim(BlankCheckValue(fps_list.Cells(0, 5).Value).ToString)
+        ' m_TelNo keeps the digits gathered by the loop above.
+        m_TelNo = Trim(m_TelNo)
 
         '該当件数を返す
         iListCount = m_ZipObj.FindKen(m_TelNo, True, p_Option)
