@@ -1890,9 +1890,9 @@ Public Class uc_todoke
                 m_TelNo += Mid(BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.Str).ToString(), j, 1)
             End If
         Next
-        ' m_TelNo ends as the trimmed phone cell text. Get_City and Get_Town reuse it, so this
+        ' m_TelNo ends as the digits of the phone cell. Get_City and Get_Town reuse it, so this
         ' method must have run before them.
-        m_TelNo = Trim(BlankCheckValue(fps_list.Cells(0, 6).Value, TypeS.Str).ToString())
+        m_TelNo = Trim(m_TelNo)
         Dim k As Integer = m_ZipObj.FindKen(m_TelNo, True, p_Option) '県サーチ
         If k > 0 Then
             ReDim m_KenList(2, k - 1)
