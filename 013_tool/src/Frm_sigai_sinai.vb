@@ -81,7 +81,7 @@ Public Class Frm_sigai_sinai
         Dim ls_HoseirenKen As String = ""      '補正漢字
         Dim ls_Copy As String = ""         '著作権表示
 
-        ' m_TelNo ends up holding the trimmed text of the box; the city, town and building
+        ' m_TelNo ends up holding the digits of the box; the city, town and building
         ' searches reuse it, so edits made after this search do not reach them until search runs
         ' again.
         m_TelNo = ""
@@ -92,7 +92,7 @@ Public Class Frm_sigai_sinai
             End If
         Next li_Loop
         '検索文字列をセット
-        m_TelNo = Trim(txt_tel.Text)
+        m_TelNo = Trim(m_TelNo)
 
         '都道府県取得
         li_Max = m_ZipObj.FindKen(m_TelNo, True, p_Option)
