@@ -1562,7 +1562,7 @@ Public Class Frm_search_cust
         End If
 
         'コンボボックスのフォントサイズのフォントを作成
-        Dim fnt As New Font(txt, cmb.Font.Size)
+        Dim fnt As New Font(cmb.Font.FontFamily, cmb.Font.Size)
         'ブラシを作成
         Dim b As SolidBrush
         Try
