@@ -78,12 +78,12 @@ Public Class Frm_kibobi
     ' 商品入力画面起動
     Dim win As New Frm_syohin
     win.ShowDialog()
+    win.Dispose()
 
     ' Frm_syohin sets NextWindowState. For these states this screen closes as well; otherwise it
     ' stays open for corrections.
     Select Case NextWindowState
       Case WState.Irai, WState.Todoke, WState.Finish
-        win.Dispose()
         Me.Close()
     End Select
   End Sub
