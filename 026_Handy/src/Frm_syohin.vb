@@ -119,10 +119,10 @@ Public Class Frm_syohin
         GetData()
         Dim wHead As New Frm_printjoken
         wHead.ShowDialog()
+        wHead.Dispose()
         ' The screen closes only for these next states. Otherwise it stays open for more edits.
         Select Case NextWindowState
             Case WState.Irai, WState.Todoke, WState.Finish
-                wHead.Dispose()
                 Me.Close()
         End Select
 
@@ -383,6 +383,7 @@ Public Class Frm_syohin
         End Select
 
         wFrm.ShowDialog()
+        wFrm.Dispose()
     End Sub
 
     ''' <summary>
