@@ -784,7 +784,7 @@ Partial Public Class frm_hassou
 
             If My.Computer.Keyboard.CtrlKeyDown = True Then
                 If e.Button = Windows.Forms.MouseButtons.Right Then
-                    cms_header.Show(New Point(e.X, e.Y))
+                    cms_header.Show(fp_list, New Point(e.X, e.Y))
                 End If
             End If
 
