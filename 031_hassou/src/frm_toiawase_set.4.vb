@@ -267,7 +267,7 @@ Partial Public Class frm_toiawase_set
             ' The header menu opens only on a Ctrl+right click, and only after tags has been set.
             If My.Computer.Keyboard.CtrlKeyDown Then
                 If e.Button = Windows.Forms.MouseButtons.Right Then
-                    cms_header.Show(New Point(e.X, e.Y))
+                    cms_header.Show(fp_list, New Point(e.X, e.Y))
                 End If
             End If
         Else
