@@ -209,10 +209,8 @@ Partial Public Class frm_denprint
             Dim lst_item As New ToolStripMenuItem
             lst_item.Text = fps_list.ColumnHeader.Cells(0, ii).Text
             Try
-                ' Array.IndexOf gives -1 when the header text is missing from the saved names, and
-                ' vis is Nothing if loading failed. Either way the lookup throws, the catch
-                ' swallows it and the item stays unchecked.
-                If vis(Array.IndexOf(tags, lst_item.Text)).ToLower = "true" Then
+                ' The item shows whether the column is visible now.
+                If fps_list.Columns(ii).Visible Then
                     lst_item.Checked = True
                 Else
                     lst_item.Checked = False
