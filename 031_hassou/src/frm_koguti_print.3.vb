@@ -87,10 +87,8 @@ Partial Public Class frm_koguti_print
             Dim tsMenu As New ToolStripMenuItem
             tsMenu.Text = fps_list.ColumnHeader.Cells(0, i).Text
             Try
-                ' Array.IndexOf gives -1 when a header text is not among the saved tags, and a
-                ' short or unset list fails the same way; the exception is swallowed and the item
-                ' stays unchecked.
-                If vis(Array.IndexOf(tags, tsMenu.Text)).ToLower = "true" Then
+                ' The item shows whether the column is visible now.
+                If fps_list.Columns(i).Visible Then
                     tsMenu.Checked = True
                 Else
                     tsMenu.Checked = False
