@@ -131,10 +131,8 @@ Partial Public Class frm_toiawase_set
 
             '-----2020.8.5 Header Check状況設定
             Try
-                ' Visibility is looked up by header text in the saved names. A header missing from
-                ' the settings gives index -1; the exception is swallowed and the item stays
-                ' unchecked.
-                If vis(Array.IndexOf(tags, hItem.Text)).ToLower = "true" Then
+                ' The item shows whether the column is visible now.
+                If fps_list.Columns(li_i).Visible Then
                     hItem.Checked = True
                 Else
                     hItem.Checked = False
