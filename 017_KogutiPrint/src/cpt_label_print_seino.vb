@@ -73,6 +73,7 @@ Public Class Cpt_label_print_seino
         ' Cleared first so rows from an earlier call are not printed again. If the query fails,
         ' the set stays empty.
         ds.Clear()
+        pageStartKey.Clear()
 
         ' ORDER BY auto_no keeps row order stable, and the row indexes kept in pageStartKey depend
         ' on that order.
@@ -329,7 +330,7 @@ Public Class Cpt_label_print_seino
                 ' il_page already holds the next page number here. For example, with ToPage 3,
                 ' printing stops once page 3 is done and il_page becomes 4. The reset lets the
                 ' document print again from the first row.
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange <> Printing.PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     printStart = False
                 Else
                     e.HasMorePages = False
