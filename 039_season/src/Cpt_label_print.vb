@@ -62,6 +62,7 @@ Public Class Cpt_label_print
 
         ' Clearing first keeps repeated queries from piling rows onto the previous result.
         ds.Clear()
+        pageStartKey.Clear()
         ls_sql = " SELECT Customer.Customer_id, Customer.Customer_name, Customer.Customer_zip, " & vbCrLf
 
         ls_sql += "Customer.Customer_add1, Customer.Customer_add2, Customer.Customer_add3, " & vbCrLf
