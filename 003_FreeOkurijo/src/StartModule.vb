@@ -237,7 +237,7 @@ Public Class StartModule : Implements IDisposable
         End If
 
         ' Margins are zeroed here, so any offset has to come from left_m and top_m.
-        obj.pd.PrinterSettings.DefaultPageSettings.Margins = New Drawing.Printing.Margins(0, 0, 0, 0)
+        obj.pd.DefaultPageSettings.Margins = New Drawing.Printing.Margins(0, 0, 0, 0)
         Return True
     End Function
 
