@@ -1430,7 +1430,7 @@ Public Class StartModule
         End If
 
         '余白を0
-        obj.pd.PrinterSettings.DefaultPageSettings.Margins = New Drawing.Printing.Margins(0, 0, 0, 0)
+        obj.pd.DefaultPageSettings.Margins = New Drawing.Printing.Margins(0, 0, 0, 0)
 
         Return True
 
