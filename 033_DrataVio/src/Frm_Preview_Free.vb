@@ -74,6 +74,7 @@ Public Class Frm_Preview_Free
             loadClasses = CType(serializer.Deserialize(stream), LabelInfo())
             stream.Close()
         Catch ex As Exception
+            If stream IsNot Nothing Then stream.Close()
             MessageBox.Show(ex.Message)
 
         End Try
@@ -559,7 +560,7 @@ Public Class Frm_Preview_Free
         End If
 
         '印刷プレビュー用紙を上部と左に印刷するため０をセット
-        PrintPreviewControl1.Document.PrinterSettings.DefaultPageSettings.Margins = _
+        PrintPreviewControl1.Document.DefaultPageSettings.Margins = _
                     New System.Drawing.Printing.Margins(0, 0, 0, 0)   'ジャムるので変更
 
         Return True
