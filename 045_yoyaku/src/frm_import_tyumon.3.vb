@@ -295,7 +295,7 @@ Partial Class frm_import_tyumon
                     ' 補足連絡先
                     sbuy.Customer_tel2 = cmnModule.BlankCheckValue(wrd("Customer_tel2"), cmnModule.TypeS.Str)
                     ' Payment code "001" gives status "1" and any other code gives "2".
-                    If wrd("Customer_nyukin") = "001" Then
+                    If cmnModule.BlankCheckValue(wrd("Customer_nyukin"), cmnModule.TypeS.Str) = "001" Then
                         sbuy.Nyukin_Status = "1"
                     Else
                         sbuy.Nyukin_Status = "2"
