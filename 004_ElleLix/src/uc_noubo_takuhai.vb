@@ -101,6 +101,7 @@ Public Class uc_noubo_takuhai
             g.FillRectangle(backBrush2, rect.Right, rect.Top, _
                 tcon.Width - rect.Right, rect.Height)
             g.Dispose()
+            backBrush2.Dispose()
         End If
     End Sub
 
