@@ -56,10 +56,8 @@ Partial Public Class Frm_season_print
             Dim tsddl As New ToolStripMenuItem()
             tsddl.Text = Me.fps_list.ColumnHeader.Cells(0, i).Text
             Try
-                ' If the text is not among the saved tags, IndexOf returns -1 and the lookup
-                ' throws. The catch then leaves the item unchecked, which also happens when no
-                ' settings were loaded.
-                If vis(Array.IndexOf(tags, tsddl.Text)).ToLower() = "true" Then
+                ' The item shows whether the column is visible now.
+                If Me.fps_list.Columns(i).Visible Then
                     tsddl.Checked = True
                 Else
                     tsddl.Checked = False

@@ -549,4 +549,17 @@ Public Class SeasonJobsTest
         Assert.Equal({"KA27", "SA27"}, Db.Rows("SELECT DISTINCT c.Customer_name FROM w_tyumon w JOIN Customer c ON c.company_cd = w.company_cd AND c.Customer_id = w.irai_cd WHERE w.company_cd = 'S27' AND w.sysuser = SYSTEM_USER ORDER BY c.Customer_name").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
     End Sub
 
+    ''' <summary>No saved column list yet (a new install): the header menu (Ctrl + right-click on a column header) ticks the columns shown.</summary>
+    <Fact>
+    Public Sub HeaderMenuTicksTheShownColumnsBeforeAnyListIsSaved()
+        Company("S28", "998", "SA28")
+        DirectCast(GetType(season.Frm_season_print).Assembly.GetType("season.My.MySettings").GetProperty("Default").GetValue(Nothing), System.Configuration.ApplicationSettingsBase)("tagname") = ""
+        Using form = Open("S28", season.EnumMenuKbn.cu, "お客様名簿印刷")
+            Dim sheet = Find(Of FpSpread)(form, "fp_list").ActiveSheet
+            Dim items = DirectCast(form.GetType().GetProperty("cms_header", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), ContextMenuStrip).Items.Cast(Of ToolStripMenuItem).ToArray()
+            Assert.Equal(Enumerable.Range(5, 16).Select(Function(i) sheet.Columns(i).Visible).ToArray(), items.Select(Function(m) m.Checked).ToArray())
+            Assert.Contains(items, Function(m) m.Checked)
+        End Using
+    End Sub
+
 End Class
