@@ -269,7 +269,7 @@ Partial Public Class Frm_season_print
             ' The header context menu opens only on Ctrl plus right-click on a column header.
             If My.Computer.Keyboard.CtrlKeyDown = True Then
                 If e.Button = MouseButtons.Right Then
-                    cms_header.Show(New Point(e.X, e.Y))
+                    cms_header.Show(fp_list, New Point(e.X, e.Y))
                 End If
             End If
         Else
