@@ -111,9 +111,8 @@ Public Class Frm_search_cust
             menu.Text = fps_list.ColumnHeader.Cells(0, i).Text
             '' 非表示にしない列は、チェックをつけておく
             Try
-                ' A header missing from the saved list makes IndexOf return -1. The lookup then
-                ' throws and the item stays unchecked.
-                If vis(Array.IndexOf(tags, menu.Text)).ToLower = "true" Then
+                ' The item shows whether the column is visible now.
+                If fps_list.Columns(i).Visible Then
                     menu.Checked = True
                 Else
                     menu.Checked = False
@@ -847,7 +846,7 @@ Public Class Frm_search_cust
                 ' until ColumnConditionSet has run.
                 If My.Computer.Keyboard.CtrlKeyDown Then
                     If e.Button = Windows.Forms.MouseButtons.Right Then
-                        Me.cms_header.Show(New Point(e.X, e.Y))
+                        Me.cms_header.Show(fp_list, New Point(e.X, e.Y))
                     End If
                 End If
             End If
@@ -1336,7 +1335,7 @@ Public Class Frm_search_cust
             str = cbo.Text
         End If
 
-        Dim f As Font = New Font(str, cbo.Font.Size)
+        Dim f As Font = New Font(cbo.Font.FontFamily, cbo.Font.Size)
         Dim b As SolidBrush
         Try
             If e.Index > -1 Then
