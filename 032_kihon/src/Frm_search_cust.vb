@@ -126,9 +126,8 @@ Public Class Frm_search_cust
             Dim hwk As New ToolStripMenuItem()
             hwk.Text = fps_list.ColumnHeader.Cells(0, i).Text
             Try
-                ' A header missing from the saved tags gives IndexOf -1. That throws, the error is
-                ' swallowed, and the item stays unchecked.
-                If vis(Array.IndexOf(tags, hwk.Text)).ToLower = "true" Then
+                ' The item shows whether the column is visible now.
+                If fps_list.Columns(i).Visible Then
                     hwk.Checked = True
                 Else
                     hwk.Checked = False
@@ -973,7 +972,7 @@ Public Class Frm_search_cust
             If tags Is Nothing Then Exit Sub
             If My.Computer.Keyboard.CtrlKeyDown Then
                 If e.Button = MouseButtons.Right Then '右ボタンが押されているか調べる
-                    Me.cms_header.Show(New Point(e.X, e.Y))
+                    Me.cms_header.Show(fp_list, New Point(e.X, e.Y))
                 End If
             End If
             Exit Sub
