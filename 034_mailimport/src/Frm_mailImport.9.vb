@@ -24,7 +24,7 @@ Partial Public Class Frm_mailImport
             Dim lst_item As New ToolStripMenuItem
             lst_item.Text = fps_list.ColumnHeader.Cells(0, ii).Text
             Try
-                If vis(Array.IndexOf(tags, lst_item.Text)).ToLower = "true" Then
+                If fps_list.Columns(ii).Visible Then
                     lst_item.Checked = True
                 Else
                     lst_item.Checked = False
