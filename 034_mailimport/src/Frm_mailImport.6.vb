@@ -221,8 +221,8 @@ Partial Public Class Frm_mailImport
         Company_zip = m_Company.company_zip.Trim
         company_add1 = m_Company.company_add1
         company_add2 = m_Company.company_add2
-        company_tel = m_Company.company_tel.Trim
-        company_fax = m_Company.company_fax.Trim
+        company_tel = If(m_Company.company_tel, "").Trim
+        company_fax = If(m_Company.company_fax, "").Trim
         company_bankaccount_name = m_Company.company_bankaccount_name
         company_bankaccount_no = m_Company.company_bankaccount_no
         daihyo_name = m_Company.daihyo_name
