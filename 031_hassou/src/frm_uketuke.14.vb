@@ -100,6 +100,7 @@ Partial Public Class frm_uketuke
                 custfrm.CustKbn = kihon.EnumCustomerKbn.Todoke
                 AddHandler custfrm.Add_After_Customer, AddressOf Addtodokecustomer
                 custfrm.ShowDialog()
+                custfrm.Dispose()
 
             Case "cb_new"
 
