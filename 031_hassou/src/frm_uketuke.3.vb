@@ -162,6 +162,7 @@ Partial Public Class frm_uketuke
 
         'ダイアログモードで表示
         oFrm.ShowDialog()
+        oFrm.Dispose()
 
     End Sub
 
@@ -486,6 +487,7 @@ Partial Public Class frm_uketuke
                         ' a new customer from their details, and "no" carries on as if nothing was
                         ' found.
                         Case "select"
+                            frm_dialog.Dispose()
                             ue_header_new()
 
                             ib_Newcust_mode = False
@@ -496,6 +498,7 @@ Partial Public Class frm_uketuke
 
                             Return 1
                         Case "copy"
+                            frm_dialog.Dispose()
                             ib_Newcust_mode = True
                             ue_header_enableset(True)
 
@@ -710,6 +713,7 @@ Partial Public Class frm_uketuke
 
         'ダイアログモードで表示
         oFrm.ShowDialog()
+        oFrm.Dispose()
 
     End Sub
 
@@ -748,6 +752,7 @@ Partial Public Class frm_uketuke
 
         'ダイアログモードで表示
         oFrm.ShowDialog()
+        oFrm.Dispose()
 
     End Sub
 
