@@ -664,6 +664,7 @@ Public Class uc_todoke
                             frmcust.CustKbn = kihon.EnumCustomerKbn.届け先
                             AddHandler frmcust.Add_After_Customer, AddressOf Addcustomer
                             frmcust.ShowDialog()
+                            frmcust.Dispose()
 
                         End If
 
@@ -932,6 +933,7 @@ Public Class uc_todoke
                 Return -1
             End If
             Dim s As String = frm.is_kbn
+            frm.Dispose()
 
             Select Case s
 
@@ -1209,6 +1211,7 @@ Public Class uc_todoke
         AddHandler frm.Select_Customer, AddressOf Select_Customer
 
         frm.ShowDialog()
+        frm.Dispose()
 
 
     End Sub
