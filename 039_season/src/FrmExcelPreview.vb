@@ -141,10 +141,10 @@ Public Class FrmExcelPreview
         ls_sql += "  Customer.Customer_zip as 依頼主郵便番号1 ,  Customer.Customer_zip as 依頼主郵便番号2 ,Customer.Customer_zip as 依頼主郵便番号3 ," & vbNewLine
         ls_sql += "  Customer.Customer_zip as 依頼主郵便番号4 ,  Customer.Customer_zip as 依頼主郵便番号5 ,Customer.Customer_zip as 依頼主郵便番号6 ,Customer.Customer_zip as 依頼主郵便番号7 ," & vbNewLine
         ls_sql += "Customer.Customer_add1 as 依頼主県, Customer.Customer_add2 as 依頼主住所1 , Customer.Customer_add3 as 依頼主住所2 , " & vbNewLine
-        ls_sql += "Customer.Customer_add1 + Customer.Customer_add2 as 依頼主県と住所1 , Customer.customer_keitai as 依頼主携帯電話, Customer.customer_tel2 as 依頼主その他番号, " & vbNewLine
+        ls_sql += "isnull(Customer.Customer_add1, '') + isnull(Customer.Customer_add2, '') as 依頼主県と住所1 , Customer.customer_keitai as 依頼主携帯電話, Customer.customer_tel2 as 依頼主その他番号, " & vbNewLine
         ls_sql += "Customer.Customer_email as 依頼主EMAIL, customer.Customer_fax 依頼主FAX番号, " & vbNewLine
         ls_sql += "Customer.Customer_name2 as 依頼主様方会社, Customer.customer_tel as 依頼主電話番号, Customer.customer_kana as 依頼主カナ , " & vbNewLine
-        ls_sql += "Customer.Customer_add1 + Customer.Customer_add2 AS 依頼主県と住所1, customer.cust_memo 依頼主メモ, customer.cust_memo2 依頼主メモ2, " & vbNewLine
+        ls_sql += "isnull(Customer.Customer_add1, '') + isnull(Customer.Customer_add2, '') AS 依頼主県と住所1, customer.cust_memo 依頼主メモ, customer.cust_memo2 依頼主メモ2, " & vbNewLine
         ls_sql += "CASE Customer.keisyo WHEN '001' THEN '様' WHEN '002' THEN '御中' WHEN '003' THEN '先生' ELSE '' END as 依頼主敬称 " & vbNewLine
         ls_sql += "FROM w_cust_print, Customer " & vbNewLine
         ls_sql += "WHERE ( w_cust_print.company_cd = Customer.company_cd ) AND " & vbNewLine
@@ -473,10 +473,10 @@ Public Class FrmExcelPreview
         ls_sql += "  Customer.Customer_zip as 依頼主郵便番号1 ,  Customer.Customer_zip as 依頼主郵便番号2 ,Customer.Customer_zip as 依頼主郵便番号3 ," & vbNewLine
         ls_sql += "  Customer.Customer_zip as 依頼主郵便番号4 ,  Customer.Customer_zip as 依頼主郵便番号5 ,Customer.Customer_zip as 依頼主郵便番号6 ,Customer.Customer_zip as 依頼主郵便番号7 ," & vbNewLine
         ls_sql += "Customer.Customer_add1 as 依頼主県, Customer.Customer_add2 as 依頼主住所1 , Customer.Customer_add3 as 依頼主住所2 , " & vbNewLine
-        ls_sql += "Customer.Customer_add1 + Customer.Customer_add2 as 依頼主県と住所1 , Customer.customer_keitai as 依頼主携帯電話, Customer.customer_tel2 as 依頼主その他番号, " & vbNewLine
+        ls_sql += "isnull(Customer.Customer_add1, '') + isnull(Customer.Customer_add2, '') as 依頼主県と住所1 , Customer.customer_keitai as 依頼主携帯電話, Customer.customer_tel2 as 依頼主その他番号, " & vbNewLine
         ls_sql += "Customer.Customer_email as 依頼主EMAIL, customer.Customer_fax 依頼主FAX番号, customer.cust_memo 依頼主メモ, customer.cust_memo2 依頼主メモ2, " & vbNewLine
         ls_sql += "Customer.Customer_name2 as 依頼主様方会社, Customer.customer_tel as 依頼主電話番号, Customer.customer_kana as 依頼主カナ , " & vbNewLine
-        ls_sql += "Customer.Customer_add1 + Customer.Customer_add2 AS 依頼主県と住所1," & vbNewLine
+        ls_sql += "isnull(Customer.Customer_add1, '') + isnull(Customer.Customer_add2, '') AS 依頼主県と住所1," & vbNewLine
         ls_sql += "CASE Customer.keisyo WHEN '001' THEN '様' WHEN '002' THEN '御中' WHEN '003' THEN '先生' ELSE '' END as 依頼主敬称 " & vbNewLine
         ls_sql += "FROM w_cust_print, Customer " & vbNewLine
         ls_sql += "WHERE ( w_cust_print.company_cd = Customer.company_cd ) AND " & vbNewLine
