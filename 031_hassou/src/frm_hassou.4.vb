@@ -430,6 +430,8 @@ Partial Public Class frm_hassou
             tran.Commit()
         Catch ex As Exception
             tran.Rollback()
+            frm_p.Close()
+            frm_p.Dispose()
             MessageBox.Show(ex.Message)
             Return False
         Finally
@@ -549,6 +551,7 @@ Partial Public Class frm_hassou
 
         ' The lookup is modal, so the pick is applied before this call returns.
         lookupform.ShowDialog()
+        lookupform.Dispose()
     End Sub
 
     Private Sub Select_Syohin1(ByVal syohincd As String, ByVal syohinname As String, ByVal syohintanka As Decimal, ByVal syohinjuryo As Decimal, ByVal frm As PremiumCmnForm.Frm_lookup_syohin)
