@@ -135,6 +135,7 @@ Partial Public Class frm_hassou
                 Case "3"
                     fps_list.Cells(row, 24).Value = originalval
             End Select
+            dbsyohin.Dispose()
         Else
             If kbn = 1 Then
                 fps_list.Cells(row, 8).Value = dbsyohin.syohinname  '商品摘要
