@@ -249,6 +249,8 @@ Partial Public Class frm_hassou
 
         Catch ex As Exception
             tran.Rollback()
+            pFrm.Close()
+            pFrm.Dispose()
             MessageBox.Show(ex.Message)
             Return False
         Finally
@@ -296,12 +298,12 @@ Partial Public Class frm_hassou
         data = data & "<問合せ要求>"
         data = data & "  <基本情報>"
         data = data & "   <IPアドレス>" & cmnModule.GetIpAddress & "</IPアドレス>"
-        data = data & "   <顧客コード>" & sollatec_id & "</顧客コード>"
+        data = data & "   <顧客コード>" & System.Security.SecurityElement.Escape(sollatec_id) & "</顧客コード>"
         ' The branch-number element is left out entirely when the value is empty.
         If Not sollatec_eda = "" Then
-            data = data & "   <顧客コード枝番>" & sollatec_eda & "</顧客コード枝番>"
+            data = data & "   <顧客コード枝番>" & System.Security.SecurityElement.Escape(sollatec_eda) & "</顧客コード枝番>"
         End If
-        data = data & "   <パスワード>" & sollatec_pass & "</パスワード>"
+        data = data & "   <パスワード>" & System.Security.SecurityElement.Escape(sollatec_pass) & "</パスワード>"
         data = data & " </基本情報>"
         data = data & " <検索オプション>"
         data = data & "  <検索区分>01</検索区分>"
@@ -311,7 +313,7 @@ Partial Public Class frm_hassou
         ' One slip-number element is written per tracking number in the current batch, never more
         ' than 20.
         For Each s As String In toiawase
-            data = data & "  <伝票番号>" & s & "</伝票番号>"
+            data = data & "  <伝票番号>" & System.Security.SecurityElement.Escape(s) & "</伝票番号>"
         Next
         data = data & " </検索条件>"
         data = data & "</問合せ要求>"
@@ -372,6 +374,9 @@ Partial Public Class frm_hassou
                                     toiawaseflg2 = False
                                     toiawaseflg3 = False
                                     toiawaseflg4 = False
+                                    toiawaseno = ""
+                                    update_dt = ""
+                                    toiawasejyoukyou = ""
 
                                 Case "問い合わせ情報"
                                     flg = True
@@ -489,7 +494,7 @@ Partial Public Class frm_hassou
                                     ' The key is the slip number and the value is {status, work
                                     ' date}. Hashtable.Add throws on a repeated slip number; the
                                     ' catch below then shows the message and fails the run.
-                                    ht_sollatec.Add(toiawaseno, {toiawasejyoukyou, update_dt})
+                                    If toiawaseno <> "" Then ht_sollatec.Add(toiawaseno, {toiawasejyoukyou, update_dt})
                                     flg = False
                                     dataflg = False
                                     toiawaseflg = False
