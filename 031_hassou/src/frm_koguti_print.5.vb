@@ -480,6 +480,7 @@ Partial Public Class frm_koguti_print
 
         Dim cls_com As New cls.Cls_company
         If cls_com.SearchKey(ClsGloval.gs_company) = False Then
+            cls_com.Dispose()
             Exit Sub
         End If
         kyoninName = cls_com.company_name
