@@ -111,7 +111,7 @@ Partial Public Class frm_koguti_print
         End Select
 
         '依頼主コード
-        sbuf(15) = buy.Customer_id.PadRight(7, "0"c)
+        sbuf(15) = buy.Customer_id.PadLeft(7, "0"c)
         '依頼主電話番号
         sbuf(16) = StrConv(buy.Customer_tel, VbStrConv.Narrow)
         If sbuf(16).Length > 13 Then
@@ -349,11 +349,11 @@ Partial Public Class frm_koguti_print
         '顧客住所1
         stxt = ""
         stxt = buydetail.Customer_add1 & buydetail.Customer_add2 & buydetail.Customer_add3
-        sbuf(4) = stxt.Substring(0, 16)
+        sbuf(4) = Mid(stxt, 1, 16)
         '顧客住所2
-        sbuf(5) = stxt.Substring(17, 16)
+        sbuf(5) = Mid(stxt, 17, 16)
         '顧客住所3
-        sbuf(6) = stxt.Substring(33, 16)
+        sbuf(6) = Mid(stxt, 33, 16)
 
         ' With no second name, the single name is spread across both name fields. Otherwise name2
         ' goes first and the main name second, each cut to 16 characters.
@@ -361,9 +361,9 @@ Partial Public Class frm_koguti_print
             '顧客名1
             shrName1 = ""
             shrName1 = buydetail.Customer_name
-            sbuf(7) = shrName1.Substring(0, 16)
+            sbuf(7) = Mid(shrName1, 1, 16)
             '顧客名2
-            sbuf(8) = shrName1.Substring(17, 16)
+            sbuf(8) = Mid(shrName1, 17, 16)
         Else
             sbuf(7) = buydetail.Customer_name2
             If sbuf(7).Length > 16 Then
@@ -379,7 +379,7 @@ Partial Public Class frm_koguti_print
         sbuf(9) = mod_Variable.ClsGloval.gs_company.Substring(mod_Variable.ClsGloval.gs_company.Length - 1) & Convert.ToDateTime(buydetail.den_toroku_dt).ToString("yyMMdd") & buydetail.Denno.PadLeft(6, "0"c) & buydetail.row_no.PadLeft(2, "0"c)
         sbuf(10) = ""
         '事業所名1
-        sbuf(11) = company_name.Substring(0, 16)
+        sbuf(11) = Mid(company_name, 1, 16)
         '事業所電話番号
         sbuf(12) = StrConv(company_tel, VbStrConv.Narrow)
         If sbuf(12).Length > 14 Then
@@ -401,13 +401,13 @@ Partial Public Class frm_koguti_print
             shrAdd = ""
             shrAdd = company_add1 & company_add2
             '依頼主住所1
-            sbuf(15) = shrAdd.Substring(0, 16)
+            sbuf(15) = Mid(shrAdd, 1, 16)
             '依頼主住所2
-            sbuf(16) = shrAdd.Substring(17, 16)
+            sbuf(16) = Mid(shrAdd, 17, 16)
             '依頼主名1
-            sbuf(17) = company_name.Substring(0, 16)
+            sbuf(17) = Mid(company_name, 1, 16)
             '依頼主名2
-            sbuf(18) = company_name.Substring(17, 16)
+            sbuf(18) = Mid(company_name, 17, 16)
         ElseIf buy.Customer_id = buydetail.Customer_id And j.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.NonPrint Then
             '依頼主電話番号
             sbuf(13) = ""
@@ -438,17 +438,17 @@ Partial Public Class frm_koguti_print
             shrAdd = ""
             shrAdd = buy.Customer_add1 & buy.Customer_add2 & buy.Customer_add3
             '依頼主住所1
-            sbuf(15) = shrAdd.Substring(0, 16)
+            sbuf(15) = Mid(shrAdd, 1, 16)
             '依頼主住所2
-            sbuf(16) = shrAdd.Substring(17, 16)
+            sbuf(16) = Mid(shrAdd, 17, 16)
 
             If buy.Customer_name2 = Nothing OrElse buy.Customer_name2 = "" Then
                 '依頼主名1
                 shrName2 = ""
                 shrName2 = buy.Customer_name
-                sbuf(17) = shrName2.Substring(0, 16)
+                sbuf(17) = Mid(shrName2, 1, 16)
                 '依頼主名2
-                sbuf(18) = shrName2.Substring(17, 16)
+                sbuf(18) = Mid(shrName2, 17, 16)
             Else
                 sbuf(17) = buy.Customer_name2
                 If sbuf(17).Length > 16 Then
