@@ -411,6 +411,8 @@ Partial Public Class frm_toiawase_set
 
                                     Catch ex As Exception
 
+                                        MessageBox.Show(ex.Message)
+
                                         Exit Sub
 
                                     End Try
