@@ -485,7 +485,7 @@ Partial Public Class frm_uketuke
 
         '企画対応
         If Mod_variable.ClsGloval.ClsUnit.Keikaku Then
-            t_buydetail.cb_yotei.Visible = True
+            t_buydetail.cb_yotei.Visible = My.Computer.FileSystem.FileExists(Application.StartupPath & "\yoyaku.dll")
         Else
             t_buydetail.cb_yotei.Visible = False
         End If
