@@ -273,6 +273,8 @@ Partial Public Class frm_uketuke
         ' the modal dialog is still open.
         AddHandler flc.Select_Customer, AddressOf Select_Customer_todoke
         flc.ShowDialog()
+        RemoveHandler flc.Select_Customer, AddressOf Select_Customer_todoke
+        flc.Dispose()
 
     End Sub
     ''拡張ポップアップ検索からの届先より
@@ -452,11 +454,14 @@ Partial Public Class frm_uketuke
                 ''単価変更
                 CustTankaChange(BlankCheckValue(Uc_header1.GetValue(0, "seikyu_cd"), TypeS.Str).ToString, BlankCheckValue(Uc_header1.GetValue(0, "customer_id"), TypeS.Str).ToString, c(i).Customer_id, row)
                 Dim objCust As New cls.Cls_customer
-                ''追加ラベル追加
-                If objCust.SearchKeyCustomer(c(i).Customer_id, ClsGloval.gs_company) = True Then
-                    Me.detail_showballoontip(objCust, row)
+                Try
+                    ''追加ラベル追加
+                    If objCust.SearchKeyCustomer(c(i).Customer_id, ClsGloval.gs_company) = True Then
+                        Me.detail_showballoontip(objCust, row)
+                    End If
+                Finally
                     objCust.Dispose()
-                End If
+                End Try
 
                 ' The row leaves new-customer mode before the copied fields are set, then is
                 ' locked by ue_detail_enableset at the end.
