@@ -35,6 +35,7 @@ Partial Public Class frm_uketuke
         ' Constraints are off so rows from the list query that break the dataset schema don't make
         ' Fill throw.
         ds.EnforceConstraints = False
+        Try
         adp.Fill(ds.entryCheckList, ll_no, ldt_dt, ClsGloval.gs_company)
         rep.SetDataSource(ds)
         Dim number As Integer
@@ -95,6 +96,7 @@ Partial Public Class frm_uketuke
                 .Dispose()
             End Try
         End With
+        Finally
         ' Close and Dispose each have their own Try so a failure in Close still lets Dispose run.
         Try
             rep.Close()
@@ -105,6 +107,7 @@ Partial Public Class frm_uketuke
             rep.Dispose()
         Catch ex As Exception
             '@非表示エラー
+        End Try
         End Try
     End Sub
     Private Sub frm_uketuke_load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -196,7 +199,11 @@ Partial Public Class frm_uketuke
         Me.Uc_detail1.RowCount = 0
         Dim lo_con As OleDb.OleDbConnection
         lo_con = New OleDb.OleDbConnection
-        If MSSSqlConnect(lo_con, True) = False Then Exit Sub
+        If MSSSqlConnect(lo_con, True) = False Then
+            Me.Uc_header1.ResumeLayout()
+            Me.Uc_detail1.ResumeLayout()
+            Exit Sub
+        End If
         Try
             lo_con.Open()
         Catch ex As Exception
@@ -205,6 +212,8 @@ Partial Public Class frm_uketuke
             End If
             Me.Cursor = Cursors.Default
             MessageBox.Show("接続に失敗しました。")
+            Me.Uc_header1.ResumeLayout()
+            Me.Uc_detail1.ResumeLayout()
             Exit Sub
         End Try
 
@@ -218,6 +227,8 @@ Partial Public Class frm_uketuke
         Catch ex As Exception
             lo_tx.Rollback()
             MessageBox.Show(ex.Message())
+            Me.Uc_header1.ResumeLayout()
+            Me.Uc_detail1.ResumeLayout()
             Exit Sub
         Finally
             If lo_con.State = ConnectionState.Open Then
@@ -338,8 +349,8 @@ Partial Public Class frm_uketuke
 
             '在庫-数量1管理 2013/10/07
             Try
-                ' Any exception inside this block is caught here, and the commit below still runs
-                ' with the header and detail changes.
+                ' Any exception inside this block is passed on to the outer handler, which rolls
+                ' back the whole order.
                 If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\brabevik.dll") = True Then
                     If updatesu1flg(buy_, lo_con, lo_tx) = False Then
                         lo_tx.Rollback()
@@ -355,6 +366,7 @@ Partial Public Class frm_uketuke
             Catch ex As Exception
                 Me.Uc_header1.ResumeLayout()
                 Me.Uc_detail1.ResumeLayout()
+                Throw
             End Try
 
             lo_tx.Commit()
@@ -640,7 +652,7 @@ Partial Public Class frm_uketuke
                     Me.Uc_header1.CurrentCellPosition = New CellPosition(0, "customer_id")
                     Return False
                 End If
-                If Me.Uc_header1.GetValue(0, "customer_id") Is Nothing Then
+                If BlankCheckValue(Me.Uc_header1.GetValue(0, "customer_id"), TypeS.Str).ToString = "" Then
                     MessageBox.Show("お客様が指定されていません。")
                     Me.Uc_header1.CurrentCellPosition = New CellPosition(0, "customer_id")
                     Return False
