@@ -19,7 +19,7 @@ Partial Public Class frm_uketuke
         buydetail.company_cd = Mod_variable.ClsGloval.gs_company
         ' sort_no is 1-based, so grid row 0 is stored as "1".
         buydetail.sort_no = (row + 1).ToString
-        buydetail.koshin_dt = Date.Now.ToString("yyyy/MM/dd HH: mm:ss")
+        buydetail.koshin_dt = Date.Now.ToString("yyyy/MM/dd HH:mm:ss")
         ' Shorter IDs are zero-padded to 6 characters, for example "123" becomes "000123". Longer
         ' IDs are left as they are.
         buydetail.Customer_id = BlankCheckValue(Uc_detail1.GetValue(row, "customer_id"), TypeS.Str).ToString.PadLeft(6, "0"c)            '顧客ID
