@@ -16,8 +16,8 @@ Partial Public Class frm_uketuke
         If lookupform.ib_rt Then
             il_renzokuflg = False
             ue_query(lookupform.il_no, lookupform.idt_dt, ClsGloval.gs_company)
-            lookupform.Dispose()
         End If
+        lookupform.Dispose()
     End Sub
     ''' <summary>
     ''' Loads an existing order by number, date and company, then turns it into an unsaved new order
@@ -48,6 +48,8 @@ Partial Public Class frm_uketuke
         Dim cn As New OleDb.OleDbConnection
 
         If MSSSqlConnect(cn, True) = False Then
+            Uc_header1.ResumeLayout()
+            Uc_detail1.ResumeLayout()
             Exit Sub
         End If
 
@@ -60,6 +62,9 @@ Partial Public Class frm_uketuke
             End If
             Me.Cursor = Cursors.Default
             MessageBox.Show("接続に失敗しました。")
+            cn.Dispose()
+            Uc_header1.ResumeLayout()
+            Uc_detail1.ResumeLayout()
             Exit Sub
         End Try
         Dim tr As OleDbTransaction = cn.BeginTransaction()
@@ -106,15 +111,14 @@ Partial Public Class frm_uketuke
             MessageBox.Show(ex.Message)
             Exit Sub
         Finally
+            tr.Dispose()
             If cn.State = ConnectionState.Open Then
                 cn.Close()
             End If
+            cn.Dispose()
+            Uc_header1.ResumeLayout()
+            Uc_detail1.ResumeLayout()
         End Try
-
-        cn.Dispose()
-
-        Uc_header1.ResumeLayout()
-        Uc_detail1.ResumeLayout()
 
         txt_uke_dt.Select()
         txt_uke_dt.Focus()
@@ -142,6 +146,8 @@ Partial Public Class frm_uketuke
         Dim cn As New OleDb.OleDbConnection
 
         If MSSSqlConnect(cn, True) = False Then
+            Uc_header1.ResumeLayout()
+            Uc_detail1.ResumeLayout()
             Exit Sub
         End If
 
@@ -154,6 +160,8 @@ Partial Public Class frm_uketuke
             End If
             Me.Cursor = Cursors.Default
             MessageBox.Show("接続に失敗しました。")
+            Uc_header1.ResumeLayout()
+            Uc_detail1.ResumeLayout()
             Exit Sub
         End Try
         Dim tr As OleDbTransaction = cn.BeginTransaction()
@@ -175,12 +183,11 @@ Partial Public Class frm_uketuke
             If cn.State = ConnectionState.Open Then
                 cn.Close()
             End If
+            Uc_header1.ResumeLayout()
+            Uc_detail1.ResumeLayout()
         End Try
 
         cn.Dispose()
-
-        Uc_header1.ResumeLayout()
-        Uc_detail1.ResumeLayout()
 
         txt_uke_dt.Select()
         txt_uke_dt.Focus()
