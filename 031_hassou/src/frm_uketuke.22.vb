@@ -403,6 +403,7 @@ Partial Public Class frm_uketuke
         '条件1を渡すようにする。
         AddHandler customerFrm.Select_Customer, AddressOf select_customer
         customerFrm.ShowDialog()
+        customerFrm.Dispose()
     End Sub
 
     Private Sub select_customer(ByVal id As String, ByVal name As String, ByVal add1 As String)
