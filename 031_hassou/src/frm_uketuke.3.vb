@@ -559,6 +559,7 @@ Partial Public Class frm_uketuke
             buy_.Customer_kana = ""
             buy_.Customer_tel2 = ""
 
+            cls_cus.Dispose()
             Return False
         Else
 
