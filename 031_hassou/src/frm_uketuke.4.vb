@@ -478,7 +478,7 @@ Partial Public Class frm_uketuke
                             If m_TownList.GetLength(1) = 1 Then
                                 If cm_Iraitown.Items.Count > 0 Then
                                     Uc_header1.SetValue(0, "customer_add3", cm_Iraitown.Items(0).Text.Split(" "c)(2))
-                                    Uc_header1.SetValue(0, "customer_zip", Trim(m_TownList(0, CType(is_IraiTown, Integer))))
+                                    Uc_header1.SetValue(0, "customer_zip", Trim(m_TownList(0, 0)))
                                 End If
                             ElseIf m_TownList.GetLength(1) > 1 Then
                                 Dim row As Integer
