@@ -174,6 +174,7 @@ Partial Public Class frm_uketuke
         Dim tmpcon As New OleDb.OleDbConnection
         ' If the connection cannot be set up, the lists stay unfilled.
         If MSSSqlConnect(tmpcon, True) = False Then
+            tmpcon.Dispose()
             Exit Sub
         End If
 
@@ -187,6 +188,7 @@ Partial Public Class frm_uketuke
             End If
             Me.Cursor = Cursors.Default
             MessageBox.Show("接続に失敗しました。")
+            tmpcon.Dispose()
             Exit Sub
         End Try
 
@@ -211,6 +213,7 @@ Partial Public Class frm_uketuke
         Catch ex As Exception
             tmptran.Rollback()
             MessageBox.Show(ex.Message)
+            tmpcon.Dispose()
             Exit Sub
 
         Finally
@@ -223,7 +226,7 @@ Partial Public Class frm_uketuke
 
     ''' <summary>
     ''' Removes this order's invoice and resets billing and payment state on screen and in buy_.
-    ''' Returns False only when ParmExecute reports failure.
+    ''' Returns False when ParmExecute reports failure or the deletion raises an error.
     ''' </summary>
     Private Function ue_delete_seikyu() As Boolean
         ' Commit the edited row first so GetValue reads what the user just entered.
@@ -314,7 +317,8 @@ Partial Public Class frm_uketuke
                 ue_seikyu_enableset()
 
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message)
+                Return False
             End Try
 
         End If
@@ -336,7 +340,7 @@ Partial Public Class frm_uketuke
         Uc_header1.SetValue(0, "customer_name2", buy.Customer_name2)
         ' Removes full-width and half-width long-vowel dashes from the postal code: "123ー4567"
         ' becomes "1234567".
-        Uc_header1.SetValue(0, "customer_zip", buy.Customer_zip.Replace("ー", "").Replace("ｰ", ""))
+        Uc_header1.SetValue(0, "customer_zip", If(buy.Customer_zip, "").Replace("ー", "").Replace("ｰ", ""))
         Uc_header1.SetValue(0, "customer_add1", buy.Customer_add1)
         Uc_header1.SetValue(0, "customer_add2", buy.Customer_add2)
         Uc_header1.SetValue(0, "customer_add3", buy.Customer_add3)
@@ -358,15 +362,14 @@ Partial Public Class frm_uketuke
                 If cls_cust.SearchKeyCustomer(CLng(buy.Customer_id), ClsGloval.gs_company) = True Then
                     '注意事項がある場合はバルーン表示
                     header_showballoontip(cls_cust)
-                    cls_cust.Dispose()
                 End If
             Else
                 If cls_cust.SearchKeyCustomer(CLng(buy.Customer_id), ClsGloval.gs_company, con, tx) = True Then
                     '注意事項がある場合はバルーン表示
                     header_showballoontip(cls_cust)
-                    cls_cust.Dispose()
                 End If
             End If
+            cls_cust.Dispose()
         End If
 
         ' The billing code is shown only when the order has a customer.
