@@ -151,6 +151,7 @@ Partial Public Class frm_uketuke
             If ClsGloval.ClsUnit.Seikyu = False Then
                 Uc_header1.SetValue(0, "seikyu_taisyo_flg", "1")
                 buy_.seikyu_taisyo_flg = "1"
+                ls_buffer = "1"
             End If
 
             ' The Select always writes seikyu_taisyo_flg, so it replaces whatever was set above.
@@ -226,6 +227,7 @@ Partial Public Class frm_uketuke
         If ClsGloval.ClsUnit.Seikyu = False Then
             Uc_header1.SetValue(0, "seikyu_taisyo_flg", "1")
             buy_.seikyu_taisyo_flg = "1"
+            ip_buffer = "1"
         End If
 
         Select Case ip_buffer
