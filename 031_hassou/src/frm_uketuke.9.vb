@@ -191,11 +191,11 @@ Partial Public Class frm_uketuke
 
         '商品１選択可否
         If buydetail.syo_flg1 = "1" Then
-            Uc_detail1.Rows(Uc_detail1.CurrentCellPosition.RowIndex).Cells("syohin_name1").Selectable = True
-            Uc_detail1.Rows(Uc_detail1.CurrentCellPosition.RowIndex).Cells("syohin_name1").Style.BackColor = Color.White
+            Uc_detail1.Rows(row).Cells("syohin_name1").Selectable = True
+            Uc_detail1.Rows(row).Cells("syohin_name1").Style.BackColor = Color.White
         Else
-            Uc_detail1.Rows(Uc_detail1.CurrentCellPosition.RowIndex).Cells("syohin_name1").Selectable = False
-            Uc_detail1.Rows(Uc_detail1.CurrentCellPosition.RowIndex).Cells("syohin_name1").Style.BackColor = Color.FromArgb(224, 224, 224)
+            Uc_detail1.Rows(row).Cells("syohin_name1").Selectable = False
+            Uc_detail1.Rows(row).Cells("syohin_name1").Style.BackColor = Color.FromArgb(224, 224, 224)
         End If
 
         '-----------------------------------------------------------
@@ -247,11 +247,11 @@ Partial Public Class frm_uketuke
 
         '商品２選択可否
         If buydetail.syo_flg2 = "1" Then
-            Uc_detail1.Rows(Uc_detail1.CurrentCellPosition.RowIndex).Cells("syohin_name2").Selectable = True
-            Uc_detail1.Rows(Uc_detail1.CurrentCellPosition.RowIndex).Cells("syohin_name2").Style.BackColor = Color.White
+            Uc_detail1.Rows(row).Cells("syohin_name2").Selectable = True
+            Uc_detail1.Rows(row).Cells("syohin_name2").Style.BackColor = Color.White
         Else
-            Uc_detail1.Rows(Uc_detail1.CurrentCellPosition.RowIndex).Cells("syohin_name2").Selectable = False
-            Uc_detail1.Rows(Uc_detail1.CurrentCellPosition.RowIndex).Cells("syohin_name2").Style.BackColor = Color.FromArgb(224, 224, 224)
+            Uc_detail1.Rows(row).Cells("syohin_name2").Selectable = False
+            Uc_detail1.Rows(row).Cells("syohin_name2").Style.BackColor = Color.FromArgb(224, 224, 224)
         End If
 
         '-----------------------------------------------------------
@@ -263,12 +263,12 @@ Partial Public Class frm_uketuke
             Dim msbyteCount As Long = System.Text.Encoding.GetEncoding("shift_jis").GetByteCount(BlankCheckValue(buydetail.syohin_name3, TypeS.Str))
             If ClsGloval.gs_allSyoVisi Then
                 If msbyteCount >= 18 Then
-                    Uc_detail1.Rows(row).Cells("syohin_name3").Style.Font = New Font("MS ゴシック", 7, FontStyle.Regular, GraphicsUnit.Point, CType(128, Byte))
+                    Uc_detail1.Rows(row).Cells("syohin_name3").Style.Font = New Font("ＭＳ ゴシック", 7, FontStyle.Regular, GraphicsUnit.Point, CType(128, Byte))
                 Else
-                    Uc_detail1.Rows(row).Cells("syohin_name3").Style.Font = New Font("MS ゴシック", 9.75, FontStyle.Regular, GraphicsUnit.Point, CType(128, Byte))
+                    Uc_detail1.Rows(row).Cells("syohin_name3").Style.Font = New Font("ＭＳ ゴシック", 9.75, FontStyle.Regular, GraphicsUnit.Point, CType(128, Byte))
                 End If
             Else
-                Uc_detail1.Rows(row).Cells("syohin_name3").Style.Font = New Font("MS ゴシック", 9.75, FontStyle.Regular, GraphicsUnit.Point, CType(128, Byte))
+                Uc_detail1.Rows(row).Cells("syohin_name3").Style.Font = New Font("ＭＳ ゴシック", 9.75, FontStyle.Regular, GraphicsUnit.Point, CType(128, Byte))
             End If
         Catch ex As Exception
 
@@ -302,11 +302,11 @@ Partial Public Class frm_uketuke
 
         '商品３選択可否
         If buydetail.syo_flg3 = "1" Then
-            Uc_detail1.Rows(Uc_detail1.CurrentCellPosition.RowIndex).Cells("syohin_name3").Selectable = True
-            Uc_detail1.Rows(Uc_detail1.CurrentCellPosition.RowIndex).Cells("syohin_name3").Style.BackColor = Color.White
+            Uc_detail1.Rows(row).Cells("syohin_name3").Selectable = True
+            Uc_detail1.Rows(row).Cells("syohin_name3").Style.BackColor = Color.White
         Else
-            Uc_detail1.Rows(Uc_detail1.CurrentCellPosition.RowIndex).Cells("syohin_name3").Selectable = False
-            Uc_detail1.Rows(Uc_detail1.CurrentCellPosition.RowIndex).Cells("syohin_name3").Style.BackColor = Color.FromArgb(224, 224, 224)
+            Uc_detail1.Rows(row).Cells("syohin_name3").Selectable = False
+            Uc_detail1.Rows(row).Cells("syohin_name3").Style.BackColor = Color.FromArgb(224, 224, 224)
         End If
 
         '-----------------------------------------------------------
