@@ -45,11 +45,13 @@ Partial Public Class frm_uketuke
                 If calcCommon.f_get_denno(
                     "se", "se", "請求書番号", denno,
                     buy_.company_cd, "2", con, tx) = False Then
+                    cls.Dispose()
                     Return False
                 End If
                 If cls.CreateSeikyu(denno, buy_.den_toroku_dt, buy_.seikyu_cd, buy_.Customer_nyukin,
                                     buy_.company_cd, con, tx) = False Then
                     MsgBox("請求データの作成に失敗しました。")
+                    cls.Dispose()
                     Return False
                 End If
                 'バイヤー更新
@@ -81,6 +83,7 @@ Partial Public Class frm_uketuke
 
                 If modMSSSql.ParmExecuteTranSaction(l_Strsql, sqlItem, sqlValue, con, tx, True) = False Then
                     MsgBox("受付ヘッダーの請求更新に失敗しました。")
+                    cls.Dispose()
                     Return False
                 End If
             End If
@@ -95,6 +98,7 @@ Partial Public Class frm_uketuke
             Return False
         End If
 
+        cls.Dispose()
         Return True
     End Function
 
@@ -243,9 +247,11 @@ Partial Public Class frm_uketuke
             If calcCommon.f_get_denno(
             "ok", "ok", "お客様番号", denno,
             ClsGloval.gs_company, "2", con, tx) = False Then
+                closcustomer.Dispose()
                 Return False
             End If
             If closcustomer.InsertCustomer(denno, ClsGloval.gs_company, ClsGloval.gs_inidenpyo, con, tx) = False Then
+                closcustomer.Dispose()
                 Return False
             End If
 
