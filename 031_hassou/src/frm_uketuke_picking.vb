@@ -13,14 +13,14 @@ Partial Public Class frm_uketuke
         Dim assm As System.Reflection.Assembly
         ' galvodor.dll is preferred over yohojo.dll. The same check below picks the type name, so
         ' the assembly and the type stay paired.
-        If My.Computer.FileSystem.FileExists("galvodor.dll") Then
+        If My.Computer.FileSystem.FileExists(Application.StartupPath & "\galvodor.dll") Then
             assm = System.Reflection.Assembly.LoadFrom(Application.StartupPath & "\galvodor.dll")
         Else
             assm = System.Reflection.Assembly.LoadFrom(Application.StartupPath & "\yohojo.dll")
         End If
 
         Dim obj_type As System.Type
-        If My.Computer.FileSystem.FileExists("galvodor.dll") Then
+        If My.Computer.FileSystem.FileExists(Application.StartupPath & "\galvodor.dll") Then
             obj_type = assm.GetType("galvodor.frm_preview")
         Else
             obj_type = assm.GetType("yohojo.frm_preview")
