@@ -87,7 +87,7 @@ Partial Public Class frm_uketuke
     ''' <summary>
     ''' Saves first, then refuses the split if an invoice was printed or a payment was recorded. The
     ''' user picks rows, then one transaction creates the new order with its invoice and total,
-    ''' moves the rows and copies the mail. Afterwards it re-queries and saves again.
+    ''' copies the mail and moves the rows. Afterwards it re-queries and saves again.
     ''' </summary>
     Private Function ue_check_div() As Boolean
 
@@ -221,15 +221,6 @@ Partial Public Class frm_uketuke
                 Return False
             End If
 
-            '最後にメインを切り出した明細をもとに戻す
-            If ue_row_div(frmdiv.il_drow, newbuy, newbuydetail, cn, tx) = False Then
-                ' ue_row_div changes the lists and the grid only after all its database steps
-                ' succeed, so this rollback leaves the screen matching the database.
-                tx.Rollback()
-                If cn.State = ConnectionState.Open Then cn.Close()
-                Return False
-            End If
-
             '20160820mail
             '**メール**
             Dim mailsql As String = "insert into [maildata]" & vbCrLf
@@ -251,6 +242,15 @@ Partial Public Class frm_uketuke
             ' The first value fills the new denno in the select list. The rest match the original
             ' order in the where clause.
             If ue_exec_param(mailsql, cn, tx, newbuy.Denno, ClsGloval.gs_company, Convert.ToInt64(txt_no.Text), txt_uke_dt.Text) = False Then
+                tx.Rollback()
+                If cn.State = ConnectionState.Open Then cn.Close()
+                Return False
+            End If
+
+            '最後にメインを切り出した明細をもとに戻す
+            If ue_row_div(frmdiv.il_drow, newbuy, newbuydetail, cn, tx) = False Then
+                ' ue_row_div changes the lists and the grid only after all its database steps
+                ' succeed, so this rollback leaves the screen matching the database.
                 tx.Rollback()
                 If cn.State = ConnectionState.Open Then cn.Close()
                 Return False
