@@ -221,8 +221,11 @@ Public Class uc_detail
         ' Control index is mirrored from the list index, and detailrow.Count must still include
         ' the row, so this has to run before the list removal below. Example: 5 rows, current row
         ' 2, removes control index 3.
+        Dim delRow As uc_detail_row = detailrow(il_CurrentRow - 1)
         pnl_main.Controls.RemoveAt(detailrow.Count - 1 - (il_CurrentRow - 1))
         detailrow.RemoveAt(il_CurrentRow - 1)
+        RemoveEvent(delRow)
+        delRow.Dispose()
 
         Dim i As Integer = 1
         For Each Row In detailrow
@@ -726,6 +729,8 @@ Public Class uc_detail
 
         ' Modal, so Addcustomer runs while this call is still waiting.
         frm_kensaku.ShowDialog()
+        RemoveHandler frm_kensaku.Add_After_Customer, AddressOf Addcustomer
+        frm_kensaku.Dispose()
     End Sub
 
     Private Sub Addcustomer(c As List(Of StrCustomer))
