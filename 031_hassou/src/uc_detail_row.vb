@@ -330,6 +330,7 @@ Public Class uc_detail_row
                 Dim c As New DrataVio.Cls_siwake
                 If Not c.SearchKey(b.Customer_zip.Trim, b.dentype, Nothing, Nothing) Then
                     MessageBox.Show(SortNo.ToString & "行目の該当郵便番号の仕訳データが見つかりません。" & vbCrLf & "郵便番号の確認もしくは仕訳データが古くないか確認してください。")
+                    c.Dispose()
                     Return False
                 End If
                 c.Dispose()
@@ -348,6 +349,7 @@ Public Class uc_detail_row
                 Dim c As New DrataVio.Cls_siwake
                 If Not c.SearchKey(b.Customer_zip.Trim, b.dentype, Nothing, Nothing) Then
                     MessageBox.Show(SortNo.ToString & "行目の該当郵便番号の仕訳データが見つかりません。" & vbCrLf & "郵便番号の確認もしくは仕訳データが古くないか確認してください。")
+                    c.Dispose()
                     Return False
                 End If
                 c.Dispose()
