@@ -87,6 +87,9 @@ Public Class uc_header
         RaiseEvent HeaderFocus()
     End Sub
     Public Sub ue_copy(ByVal header As cls.str_buy)
+        For Each r As uc_header_row In headerrow
+            r.Dispose()
+        Next
         headerrow.Clear()
         pnl_main.Controls.Clear()
         ' Zoom is held off while the row is built and laid out, then the caller's setting is
@@ -136,6 +139,9 @@ Public Class uc_header
         Next
     End Sub
     Public Sub ue_query(ByVal header As cls.str_buy)
+        For Each r As uc_header_row In headerrow
+            r.Dispose()
+        Next
         headerrow.Clear()
         pnl_main.Controls.Clear()
         Dim zoom As Boolean = ClsGloval.gs_zoom
