@@ -114,12 +114,14 @@ Public Class uc_header_row
             If BlankCheckValue(buy.seikyu_taisyo_flg).ToString <> "1" And BlankCheckValue(buy.seikyu_no).ToString.Replace("0", "") = "" Then '１以外の場合請求データを作成
 
                 If f_get_denno("se", "se", "請求書番号", seikyu_no, buy.company_cd, "2", con, tx) = False Then
+                    tyumon.Dispose()
                     Return False
                 End If
 
                 '--請求データ作成
                 If tyumon.CreateSeikyu(seikyu_no, buy.den_toroku_dt, buy.seikyu_cd, buy.Customer_nyukin, buy.company_cd, con, tx) = False Then
                     MsgBox("請求データの作成に失敗しました。")
+                    tyumon.Dispose()
                     Return False
                 End If
 
@@ -138,6 +140,7 @@ Public Class uc_header_row
 
                 If MySqlUpdateTransaction(strSQL1, con, tx, True) = False Then
                     MsgBox("受付ヘッダーの請求更新に失敗しました。")
+                    tyumon.Dispose()
                     Return False
                 End If
 
@@ -150,6 +153,7 @@ Public Class uc_header_row
             Return False
 
         End If
+        tyumon.Dispose()
         Return True
     End Function
 
@@ -293,6 +297,10 @@ Public Class uc_header_row
                     strSQL = strSQL & "( t_seikyu.seikyu_no = " & newseikyuno.ToString & " ) AND  "
                     strSQL = strSQL & "( t_seikyu.seikyu_reg_dt = '" & newseikyudt & "' )   "
 
+                    If MySqlDelete(strSQL, True) = False Then
+                        Return False
+                    End If
+
                     Return True
                 End If
 
@@ -323,6 +331,10 @@ Public Class uc_header_row
                         strSQL = strSQL & " ( t_seikyu.seikyu_no = " & newseikyuno.ToString & " ) AND  "
                         strSQL = strSQL & " ( t_seikyu.seikyu_reg_dt = '" & newseikyudt & "' )   "
 
+                        If MySqlDelete(strSQL, True) = False Then
+                            Return False
+                        End If
+
                         Return True
                     Else
                         Return False
@@ -334,6 +346,9 @@ Public Class uc_header_row
                     strSQL = strSQL & " WHERE ( t_seikyu.company_cd = '" & Mod_variable.ClsGloval.gs_company & "' ) AND  "
                     strSQL = strSQL & " ( t_seikyu.seikyu_no = " & newseikyuno.ToString & " ) AND  "
                     strSQL = strSQL & " ( t_seikyu.seikyu_reg_dt = '" & newseikyudt & "' )   "
+                    If MySqlDelete(strSQL, True) = False Then
+                        Return False
+                    End If
                     Return True
                 ElseIf newprintflg = "2" Then
                     MessageBox.Show("請求データが作成されています。請求データを削除後に注文データを削除してください。")
@@ -449,6 +464,7 @@ Public Class uc_header_row
         End If
 
         If cust.SearchKeyCustomer(iraiid, Mod_variable.ClsGloval.gs_company, Nothing, Nothing) = False Then
+            cust.Dispose()
             Exit Sub
         End If
 
@@ -460,6 +476,7 @@ Public Class uc_header_row
         Else
             Uc_seikyu1.IraiId = cust.Cseikyucd
             If cust.SearchKeyCustomer(cust.Cseikyucd, Mod_variable.ClsGloval.gs_company, Nothing, Nothing) = False Then
+                cust.Dispose()
                 Exit Sub
             End If
             Uc_seikyu1.IraiName = cust.Cname
