@@ -308,16 +308,17 @@ Public Class uc_irai
                 End If
 
                 ' After moving, a locked cell or a button cell is skipped by handling the same key
-                ' again. This relies on the walk above reaching an unlocked, non-button cell.
+                ' again. A cell the walk does not move from is left as it is.
+                Dim moved As Boolean = (rw <> fps_list.ActiveRowIndex OrElse cl <> fps_list.ActiveColumnIndex)
                 fps_list.SetActiveCell(rw, cl)
 
                 If fps_list.Cells(rw, cl).Editor Is Nothing Then
-                    If fps_list.Cells(rw, cl).Locked = True Then
+                    If moved AndAlso fps_list.Cells(rw, cl).Locked = True Then
                         fp_list_KeyDown(sender, e)
                     End If
                 Else
                     ' The button test compares the text ToString returns, not the type itself.
-                    If fps_list.Cells(rw, cl).Locked = True Or fps_list.Cells(rw, cl).Editor.ToString = "ButtonCellType" Then
+                    If moved AndAlso (fps_list.Cells(rw, cl).Locked = True Or fps_list.Cells(rw, cl).Editor.ToString = "ButtonCellType") Then
                         fp_list_KeyDown(sender, e)
                     End If
                 End If
@@ -391,7 +392,8 @@ Public Class uc_irai
                                                 If BlankCheckValue(fps_list.Cells(0, 5).Value).ToString <> "" And _
                                                 BlankCheckValue(fps_list.Cells(3, 2).Value).ToString = "" And _
                                                 BlankCheckValue(fps_list.Cells(4, 2).Value).ToString <> "" And _
-                                                BlankCheckValue(fps_list.Cells(3, 5).Value).ToString <> "" Then
+                                                BlankCheckValue(fps_list.Cells(3, 5).Value).ToString <> "" And _
+                                                is_city <> "" Then
 
                                                     cm_town.Items.Clear()
                                                     Dim str As String
@@ -914,6 +916,7 @@ Public Class uc_irai
                     ib_Newcust_mode = False
                     ue_EnableSet(True)
                     Ue_QueryCust(customerid)
+                    uketukecopy.Dispose()
                     Return 1
                 ' "copy" loads the found customer's details but clears the number and stays in
                 ' new-customer mode. Saving then registers a new customer with the copied details.
@@ -935,6 +938,7 @@ Public Class uc_irai
                     Ue_QueryCust(customerid)
                     fps_list.Cells(0, 2).Value = ""
                     RaiseEvent IraiChange(Nothing, fps_list.Cells(1, 2).Value.ToString)
+                    uketukecopy.Dispose()
                     Return 1
                 Case "no"
                     uketukecopy.Dispose()
@@ -1397,9 +1401,8 @@ Public Class uc_irai
         fps_list.Cells(5, 5).Value = cust_.Customer_keitai
         fps_list.Cells(0, 5).Value = cust_.Customer_tel
         fps_list.Cells(6, 2).Value = cust_.biko
-        ' Here only "0" unchecks the caution box, so an empty flag shows as checked. ue_Copy uses
-        ' the opposite rule and checks the box only for "1".
-        If cust_.tyui_flg = "0" Then
+        ' Only "1" checks the caution box here, the same rule as in ue_Copy.
+        If cust_.tyui_flg <> "1" Then
             fps_list.Cells(6, 7).Value = False
         Else
             fps_list.Cells(6, 7).Value = True
@@ -1573,7 +1576,7 @@ Public Class uc_irai
         fps_list.Cells(0, 5).Value = header.Customer_tel
         fps_list.Cells(6, 2).Value = header.biko
 
-        ' Only "1" checks the box here. ue_setData treats anything but "0" as checked.
+        ' Only "1" checks the box here. ue_setData uses the same rule.
         If header.tyui_flg = "1" Then
             fps_list.Cells(6, 7).Value = True
         Else
