@@ -13,6 +13,7 @@ Partial Public Class Uc_syobutton
     ''' </summary>
     Private is_syono_ As String = "1"
     Private is_uti_ As String = "0"
+    Private ii_colcount_ As Integer = 0
 
     '#######################
     '####プロパティー
@@ -70,11 +71,13 @@ Partial Public Class Uc_syobutton
                 lbl_setname.Visible = True
                 chk_syohin.Visible = False
                 ' Drops the quantity column so the name label can use its width.
+                If ii_colcount_ = 0 Then ii_colcount_ = TableLayoutPanel1.ColumnCount
                 TableLayoutPanel1.ColumnCount = 2
 
             Else
                 lbl_setname.Visible = False
                 chk_syohin.Visible = True
+                If ii_colcount_ > 0 Then TableLayoutPanel1.ColumnCount = ii_colcount_
                 ' lbl_suryo starts hidden in the designer, so the quantity appears only after
                 ' setflg gets a value other than "1".
                 lbl_suryo.Visible = True
@@ -121,9 +124,9 @@ Partial Public Class Uc_syobutton
         Else
             ls_val = ls_val & "(" & is_juryo_ & is_tani_ & ")"
         End If
-        ' An empty quantity leaves the label's previous text, which starts as the designer's
-        ' "123".
+        ' An empty quantity clears the label's text.
         If is_suryo_ = "" Then
+            lbl_suryo.Text = ""
         Else
             lbl_suryo.Text = is_suryo_
         End If
