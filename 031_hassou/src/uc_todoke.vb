@@ -274,6 +274,8 @@ Public Class uc_todoke
                 fp_list.EditMode = False
                 aRow = fps_list.ActiveRowIndex
                 aColumn = fps_list.ActiveColumnIndex
+                Dim sRow As Integer = aRow
+                Dim sColumn As Integer = aColumn
 
                 'フォーカス移動
                 If ib_Newcust_mode = False Then
@@ -394,12 +396,12 @@ Public Class uc_todoke
 
                 If fps_list.Cells(aRow, aColumn).Editor Is Nothing Then
 
-                    If fps_list.Cells(aRow, aColumn).Locked Then
+                    If fps_list.Cells(aRow, aColumn).Locked AndAlso (aRow <> sRow OrElse aColumn <> sColumn) Then
 
                         ' The recursive call repeats the Enter handling from the cell just
-                        ' activated, so locked cells and button cells are passed over. Each such
-                        ' target must map to a different cell on the next pass, or the recursion
-                        ' does not end. Example outside new-customer mode: Enter on column 3 steps
+                        ' activated, so locked cells and button cells are passed over. A target
+                        ' that is the cell Enter was pressed on stays active, so the recursion
+                        ' ends. Example outside new-customer mode: Enter on column 3 steps
                         ' to 4 and 5 (buttons), then 6 (locked), and lands on column 7.
                         fp_list_KeyDown(sender, e)
 
@@ -409,7 +411,7 @@ Public Class uc_todoke
 
                     ' Editor.ToString is compared with the type name, so only a ButtonCellType
                     ' editor counts as a button here.
-                    If fps_list.Cells(aRow, aColumn).Locked Or fps_list.Cells(aRow, aColumn).Editor.ToString = "ButtonCellType" Then
+                    If (fps_list.Cells(aRow, aColumn).Locked Or fps_list.Cells(aRow, aColumn).Editor.ToString = "ButtonCellType") AndAlso (aRow <> sRow OrElse aColumn <> sColumn) Then
                         fp_list_KeyDown(sender, e)
 
                     End If
@@ -503,13 +505,14 @@ Public Class uc_todoke
                                             ' A city must have been picked from the city menu
                                             ' first, because is_city is read as an index into
                                             ' m_CityList.
+                                            If is_city = "" Then Exit Sub
                                             Dim iri As String = m_CityList(0, CType(is_city, Integer))
                                             Get_Town(iri, kan)
                                             If m_TownList.GetLength(1) = 1 Then
                                                 If cm_town.Items.Count > 0 Then
                                                     fps_list.Cells(5, 3).Value = cm_town.Items(0).Text.Split(" ")(2)
 
-                                                    fps_list.Cells(3, 3).Value = Trim(m_TownList(0, CType(is_town, Integer)))
+                                                    fps_list.Cells(3, 3).Value = Trim(m_TownList(0, 0))
                                                     RaiseEvent ib_Change()
                                                     modchangeflg = True
                                                 End If
@@ -1975,7 +1978,7 @@ Public Class uc_todoke
         Dim s_moji As String = ""
         Dim k As Integer = m_ZipObj.FindTown(m_TelNo, True, p_Ken, p_Option)
         If k > 0 Then
-            ReDim m_TownList(4, k)
+            ReDim m_TownList(4, k - 1)
             Dim menulist As New List(Of ToolStripMenuItem)
             For i = 0 To k - 1
                 m_ZipObj.TownGetInfo(i, s_ZipCd, s_TownName, s_KenCd, s_CityCd, s_TownCd)
