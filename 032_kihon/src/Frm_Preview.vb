@@ -237,7 +237,7 @@ Public Class Frm_Preview
             objPrintDialog.PrinterSettings.FromPage = objPrintDialog.PrinterSettings.MinimumPage
             objPrintDialog.PrinterSettings.ToPage = objPrintDialog.PrinterSettings.MaximumPage
 
-            objPrintDialog.PrintToFile = True
+            objPrintDialog.PrintToFile = False
             objPrintDialog.AllowSelection = True
             objPrintDialog.AllowSomePages = True
             objPrintDialog.PrinterSettings.Copies = 1
