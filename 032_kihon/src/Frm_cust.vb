@@ -884,6 +884,7 @@ Public Class Frm_cust
         Dim frm As New Frm_todoke_combi
         frm.il_custid = CLng(il_custid)
         Call frm.ShowDialog()
+        Call frm.Dispose()
         Call Uct_cust_todoke1.ue_query(CLng(il_custid))
     End Sub
 
@@ -922,6 +923,7 @@ Public Class Frm_cust
         frm.CustKbn = EnumCustomerKbn.Todoke
         frm.RowStatus = EnumRowStatus.ModifyRow
         Call frm.ShowDialog()
+        Call frm.Dispose()
         Call Uct_cust_todoke1.ue_query(CLng(il_custid))
     End Sub
 
@@ -932,6 +934,7 @@ Public Class Frm_cust
         frm.CustKbn = EnumCustomerKbn.Todoke
         frm.RowStatus = EnumRowStatus.NewRow
         Call frm.ShowDialog()
+        Call frm.Dispose()
         Call Uct_cust_todoke1.ue_query(CLng(il_custid))
     End Sub
 
@@ -994,6 +997,7 @@ Public Class Frm_cust
         Dim frm As New Frm_kazoku_combi
         frm.il_custid = CLng(il_custid)
         Call frm.ShowDialog()
+        Call frm.Dispose()
         Call Uct_cust_kazoku1.ue_query(CLng(il_custid))
     End Sub
 
@@ -1004,6 +1008,7 @@ Public Class Frm_cust
         frm.CustKbn = EnumCustomerKbn.Kazoku
         frm.RowStatus = EnumRowStatus.NewRow
         Call frm.ShowDialog()
+        Call frm.Dispose()
         Call Uct_cust_kazoku1.ue_query(CLng(il_custid))
     End Sub
 
@@ -1016,6 +1021,7 @@ Public Class Frm_cust
         frm.CustKbn = EnumCustomerKbn.Kazoku
         frm.RowStatus = EnumRowStatus.ModifyRow
         Call frm.ShowDialog()
+        Call frm.Dispose()
         Call Uct_cust_kazoku1.ue_query(CLng(il_custid))
     End Sub
 
@@ -1064,6 +1070,7 @@ Public Class Frm_cust
         Dim frm As New Frm_setai_henko
         frm.il_custid = CLng(il_custid)
         Call frm.ShowDialog()
+        Call frm.Dispose()
         Call Uct_cust_kazoku1.ue_query(CLng(il_custid))
     End Sub
 
