@@ -43,6 +43,10 @@ Partial Public Class Frm_cust_bunrui
                 Else
                     ue_update2()
                 End If
+                ' The form stays open while the edits remain unsaved.
+                If mod_flg = True Then
+                    e.Cancel = True
+                End If
             End If
         End If
     End Sub
@@ -106,6 +110,10 @@ Partial Public Class Frm_cust_bunrui
                     ue_update()
                 Else
                     ue_update2()
+                End If
+                ' The current tab stays selected while the edits remain unsaved.
+                If mod_flg = True Then
+                    e.Cancel = True
                 End If
             Else
                 ' The edits stay on the old sheet but are dropped when that tab is selected again,
@@ -188,11 +196,16 @@ Partial Public Class Frm_cust_bunrui
     Private Sub CaptureScreen()
         Dim myGraphics As Graphics = Me.CreateGraphics()
         Dim s As Size = Me.Size
+        If memoryImage IsNot Nothing Then
+            memoryImage.Dispose()
+        End If
         memoryImage = New Bitmap(s.Width, s.Height, myGraphics)
+        myGraphics.Dispose()
         Dim memoryGraphics As Graphics = Graphics.FromImage(memoryImage)
         ' Copies the screen pixels at the form's position, so anything lying on top of the form at
         ' that moment is printed as well.
         memoryGraphics.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, s)
+        memoryGraphics.Dispose()
     End Sub
 
     Private Sub printDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles printDocument1.PrintPage
@@ -467,6 +480,7 @@ Partial Public Class Frm_cust_bunrui
                     If ParmExecute(h, w, v, True) = False Then
                         Exit Sub
                     End If
+                    fps_list.Cells(i, 1).Value = name
                 End If
             End If
             ' Reached for inserted, updated and untouched rows alike, so after a full pass every
@@ -866,6 +880,7 @@ Partial Public Class Frm_cust_bunrui
                     If ParmExecute(h, w, v, True) = False Then
                         Exit Sub
                     End If
+                    fps_list2.Cells(i, 1).Value = name
                 End If
             End If
             fps_list2.Cells(i, 2).Value = 0
