@@ -36,6 +36,7 @@ Public Class Frm_cust_search_flg
             If r = DialogResult.Yes Then
                 '更新処理
                 ue_update()
+                If mod_flg = True AndAlso fps_list.RowCount > 0 Then e.Cancel = True
             End If
         End If
 
@@ -101,6 +102,7 @@ Public Class Frm_cust_search_flg
             Exit Sub
         End If
 
+        Try
         Using SqlCommand As OleDbCommand = New OleDbCommand
 
             SqlCommand.Connection = SqlConnection
@@ -114,9 +116,10 @@ Public Class Frm_cust_search_flg
             fps_list.ActiveRowIndex = 0
             fps_list.ActiveColumnIndex = 0
             ' Emptying the grid discards any unsaved ticks. When the query returns no rows the
-            ' grid stays empty and the count label is not refreshed.
+            ' grid stays empty.
             fps_list.RowCount = 0
             ii_select = 0
+            SetSelectKensu()
 
 
             Using SqlReader As OleDbDataReader = SqlCommand.ExecuteReader()
@@ -241,13 +244,14 @@ Public Class Frm_cust_search_flg
                 End If
             End Using
         End Using
-
+        Finally
 
         If SqlConnection.State = ConnectionState.Open Then
             SqlConnection.Close()
         End If
 
         Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 
@@ -323,6 +327,8 @@ Public Class Frm_cust_search_flg
                     Try
                         s_cust_code = CType(fps_list.Cells(i_row, 16).Value, Object).ToString()
                     Catch ex As Exception
+                        pgForm.Close()
+                        pgForm.Dispose()
                         MessageBox.Show("お客様番号が未設定です。")
                         Exit Sub
                     End Try
@@ -368,9 +374,6 @@ Public Class Frm_cust_search_flg
 
                 End If
 
-                ' Cleared for every row, so a later save sends only rows changed after this one.
-                fps_list.Cells(i_row, 17).Value = 0
-
                 '更新中pg表示
                 pgForm.Pgbar.Value = i_row
 
@@ -388,12 +391,19 @@ Public Class Frm_cust_search_flg
 
         Catch ex As Exception
             SqlTran.Rollback()
+            pgForm.Close()
+            pgForm.Dispose()
             MessageBox.Show(ex.Message)
             Exit Sub
         Finally
             If SqlConnection.State = ConnectionState.Open Then SqlConnection.Close()
         End Try
         SqlConnection.Dispose()
+
+        ' Cleared for every row, so a later save sends only rows changed after this one.
+        For i_row = 0 To fps_list.RowCount - 1
+            fps_list.Cells(i_row, 17).Value = 0
+        Next
 
 
         '更新中ｸﾛｰｽﾞ
@@ -467,8 +477,9 @@ Public Class Frm_cust_search_flg
 
                 ' column_maxNo is 0, so Enter in column 0 moves down a row. At the last row in
                 ' that column the cursor stays where it is.
-                If i_row = fps_list.RowCount - 1 And i_column = column_maxNo Then
-                ElseIf i_column = column_maxNo Then
+                If i_row = fps_list.RowCount - 1 And i_column >= column_maxNo Then
+                    i_column = column_maxNo
+                ElseIf i_column >= column_maxNo Then
                     i_row += 1
                     i_column = 0
                 Else
@@ -477,8 +488,8 @@ Public Class Frm_cust_search_flg
 
                 fps_list.SetActiveCell(i_row, i_column)
 
-                ' Recurses to skip locked cells, which relies on an unlocked cell being reached
-                ' further along the row.
+                ' Recurses to skip locked cells; a column past column_maxNo wraps to column 0,
+                ' which is unlocked.
                 If fps_list.Cells(i_row, i_column).Locked = True Then
                     fp_list_KeyDown(sender, e)
                 End If
@@ -615,6 +626,8 @@ Public Class Frm_cust_search_flg
             fps_list.Cells(i_column, 17).Value = 1
         Next
 
+        mod_flg = True
+
         ' Every row is now ticked, so the count equals the row count.
         ii_select = fps_list.RowCount
 
@@ -635,6 +648,7 @@ Public Class Frm_cust_search_flg
         Next
 
         ii_select = 0
+        mod_flg = True
 
         SetSelectKensu()
 
