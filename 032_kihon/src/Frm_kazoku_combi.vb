@@ -169,6 +169,7 @@ Public Class Frm_kazoku_combi
         ' Clearing the rows drops the previous results and their ticks before the new rows are
         ' added.
         Me.fps_list.RowCount = 0
+        il_lastclickedrow = 0
 
         Dim li As Integer = 0
 
