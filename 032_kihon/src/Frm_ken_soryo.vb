@@ -757,10 +757,13 @@ Implements cls.If_plugin           'インターフェイスを実装するた�
         Dim s As Size = Me.Size
 
         'ゼロは駄目
+        If memoryImage IsNot Nothing Then memoryImage.Dispose()
         memoryImage = New Bitmap(s.Width, s.Height, g)
+        g.Dispose()
         Dim mg As Graphics = Graphics.FromImage(memoryImage)
         'mgにフォーム全体を描画する
         mg.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, s)
+        mg.Dispose()
 
 
     End Sub
