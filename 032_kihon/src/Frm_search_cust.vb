@@ -56,6 +56,10 @@ Public Class Frm_search_cust
                           MessageBoxButtons.YesNo, MessageBoxIcon.None, MessageBoxDefaultButton.Button2)
             If ans = Windows.Forms.DialogResult.Yes Then
                 ue_update()
+                If mod_flg Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
         ColumnConditionSave()
@@ -523,6 +527,7 @@ Public Class Frm_search_cust
             fps_list.RowCount = 0
             Using dr As OleDbDataReader = cm.ExecuteReader()
                 Dim ln As Integer = 0
+                lbl_kensu.Text = ln.ToString
                 If dr.HasRows Then
                     fp_list.SuspendLayout()
                     For i As Integer = 0 To fps_list.ColumnCount - 1
@@ -704,10 +709,12 @@ Public Class Frm_search_cust
                         Exit Sub
                     End If
                 End If
-                ' The flag is reset for every row the loop visits, changed or not.
-                fps_list.Cells(i, 21).Value = 0
             Next
             tx.Commit()
+            ' The flag is reset for every row once the save is committed, changed or not.
+            For i = 0 To fps_list.RowCount - 1
+                fps_list.Cells(i, 21).Value = 0
+            Next
         Catch ex As Exception
             tx.Rollback()
             MessageBox.Show(ex.Message)
@@ -946,6 +953,7 @@ Public Class Frm_search_cust
         FrmCustDetail.CustKbn = EnumCustomerKbn.All
         FrmCustDetail.RowStatus = EnumRowStatus.ModifyRow
         FrmCustDetail.ShowDialog()
+        FrmCustDetail.Dispose()
 
 
         '再取得
@@ -1610,7 +1618,11 @@ Public Class Frm_search_cust
         Dim va() As String = {"", "", ""}
         Dim SqlConnection1 As New OleDbConnection
 
-        If Not MSSSqlConnect(SqlConnection1, True) Then Return False
+        If Not MSSSqlConnect(SqlConnection1, True) Then
+            dlg.Close()
+            dlg.Dispose()
+            Return False
+        End If
 
         Dim tx As OleDbTransaction           'トランザクションオブジェクトの生成
         Try
@@ -1621,6 +1633,8 @@ Public Class Frm_search_cust
             If SqlConnection1.State = ConnectionState.Open Then SqlConnection1.Close()
             Me.Cursor = Cursors.Default
             MessageBox.Show("接続に失敗しました。")
+            dlg.Close()
+            dlg.Dispose()
             Return False
         End Try
         'トランザクションの開始の宣言
@@ -1633,6 +1647,8 @@ Public Class Frm_search_cust
             If Not ParmExecuteTranSaction(st, pa, va, SqlConnection1, tx, True) Then
                 tx.Rollback()
                 If SqlConnection1.State = ConnectionState.Open Then SqlConnection1.Close()
+                dlg.Close()
+                dlg.Dispose()
                 Return False
             End If
 
@@ -1650,6 +1666,8 @@ Public Class Frm_search_cust
                 If Not ParmExecuteTranSaction(st, pa, va, SqlConnection1, tx, True) Then
                     tx.Rollback()
                     If SqlConnection1.State = ConnectionState.Open Then SqlConnection1.Close()
+                    dlg.Close()
+                    dlg.Dispose()
                     Return False
                 End If
 
