@@ -24,7 +24,7 @@ Public Class Frm_todoke_combi
     Private il_custid_ As Long                          '依頼人のCustomer_id
 
     ''' <summary>
-    ''' Anchor row for shift-click ticking, updated only by clicks that tick.
+    ''' Anchor row for shift-click ticking, updated by clicks that tick and reset by each search.
     ''' </summary>
     Private il_lastclickedrow As Long = 0               'クリック時の行保持用
 
@@ -177,6 +177,7 @@ Public Class Frm_todoke_combi
             Exit Sub
         End If
 
+        Try
         Using cm As New OleDb.OleDbCommand
             cm.Connection = cn
             cn.Open()
@@ -198,6 +199,7 @@ Public Class Frm_todoke_combi
                 .ActiveColumnIndex = 0                          'アクティブ列を失くす
                 .RowCount = 0                                   '行数を失くす
             End With
+            il_lastclickedrow = 0
 
             Using dr As OleDb.OleDbDataReader = cm.ExecuteReader()
                 Dim i As Integer = 0
@@ -280,21 +282,23 @@ Public Class Frm_todoke_combi
 
                         i = i + 1
                     End While
-                    ' The count label is refreshed only when rows were found.
-                    Call SetSelectKensu()
                     With Me.fps_list
                         .ActiveRowIndex = 0                              'アクティブ行は0
                     End With
                     fp_list.ResumeLayout(True)
                 End If
+                ' The count label is refreshed whether or not rows were found.
+                Call SetSelectKensu()
             End Using
         End Using
+        Finally
 
         If cn.State = ConnectionState.Open Then
             cn.Close()
         End If
 
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Function ue_preupdate() As Boolean
