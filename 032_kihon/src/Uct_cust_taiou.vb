@@ -401,9 +401,15 @@ Public Class Uct_cust_taiou
 
             End If
 
-            AddHandler cal.Click_day, AddressOf SetDateOfCalendar
-            ' The calendar is modeless. SetDateOfCalendar writes to whatever row is active when a
-            ' day is clicked, not necessarily the row whose button was pressed.
+            Dim cal_row As Integer = e.Row
+            Dim cal_orig As String = OriginalVal
+            AddHandler cal.Click_day, Sub(dt As Date)
+                                          OriginalVal = cal_orig
+                                          fps_list.ActiveRowIndex = cal_row
+                                          SetDateOfCalendar(dt)
+                                      End Sub
+            ' The calendar is modeless, so the row whose button was pressed is made active again
+            ' before SetDateOfCalendar writes the clicked day.
             cal.Show()
 
         ElseIf e.Column = Me.fps_list.ColumnCount - 1 Then  ' .ColumnCountは列の数を返す関数なので'-1'で明細の最後の列インデックス（ボタンの列）を決めている
@@ -461,9 +467,10 @@ Public Class Uct_cust_taiou
 
             End If
 
-            ' Reloading replaces every row, so unsaved edits in the grid are lost after the detail
-            ' window closes.
-            ue_query(custid)
+            ' Reloading replaces every row, so it is skipped while the grid holds unsaved edits.
+            If Not mod_flg Then
+                ue_query(custid)
+            End If
 
         End If
 
