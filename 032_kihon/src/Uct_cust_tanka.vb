@@ -206,6 +206,7 @@ Public Class Uct_cust_tanka
                 If ParmExecute(sqlText, dbParam, dbData, True) = False Then
                     Return False
                 End If
+                fps_list.Cells(ii, 4).Value = jcd
             Else
                 ' Existing rows are written only when column 5 is 1, set by an edit or the bulk
                 ' price change. Untouched rows cost no UPDATE.
@@ -282,7 +283,10 @@ Public Class Uct_cust_tanka
                 End If
                 fps_list.SetActiveCell(row, col)
                 If fps_list.Cells(row, col).Locked = True Then
-                    fp_list_KeyDown(sender, e)
+                    If col < column_maxNo Then
+                        fps_list.SetActiveCell(row, col + 1)
+                        fp_list_KeyDown(sender, e)
+                    End If
                     Exit Sub
                 End If
 
@@ -339,6 +343,8 @@ Public Class Uct_cust_tanka
 
         Frm_lookup_syohin_multi.is_cd = cds
         Frm_lookup_syohin_multi.ShowDialog()
+        RemoveHandler Frm_lookup_syohin_multi.Click_Syohin, AddressOf Select_Syohin1
+        Frm_lookup_syohin_multi.Dispose()
 
     End Sub
 
@@ -360,6 +366,7 @@ Public Class Uct_cust_tanka
                 ' Empty DB code plus flag 1 makes the next save INSERT this row.
                 fps_list.Cells(rr, 4).Value = ""
                 fps_list.Cells(rr, 5).Value = 1
+                mod_flg = True
             End If
             ii += 1
         Next
@@ -404,6 +411,7 @@ Public Class Uct_cust_tanka
                 End If
                 ' Every row is flagged so the new prices are written on the next save.
                 fps_list.Cells(ii, 5).Value = 1
+                mod_flg = True
             Next
         End If
         frm.Dispose()
