@@ -75,6 +75,7 @@ Public Class frm_CustCopy
         End If
 
         ''データの読込み
+        Try
         Using cmd As New System.Data.OleDb.OleDbCommand
             cmd.Connection = cnSQL
             cnSQL.Open()
@@ -159,9 +160,12 @@ Public Class frm_CustCopy
             End Using
         End Using
 
+        Finally
         If cnSQL.State = ConnectionState.Open Then cnSQL.Close()
+        cnSQL.Dispose()
 
         Cursor = Cursors.Default                                 'カーソルを元に戻す
+        End Try
     End Sub
 
 
