@@ -455,7 +455,7 @@ Public Class Frm_siborikomi
 
                     ' sWhereDt names buy_detail columns, so it can only go into subqueries that
                     ' join buy_detail. It has to come before the GROUP BY that closes the IN list.
-                    If sWhereDt <> "" Then sSyohinWhere = sSyohinWhere & "and " & sWhereDt
+                    If sWhereDt <> "" AndAlso sSyohinWhere <> "" Then sSyohinWhere = sSyohinWhere & "and " & sWhereDt
                     If sSyohinWhere <> "" Then sSyohinWhere = sSyohinWhere & "GROUP BY bubu.Customer_id, C.setai_cd ) "
                     ' Choosing a product kind counts as a condition even with nothing checked,
                     ' which keeps the date-only subquery below from being added.
@@ -551,6 +551,12 @@ Public Class Frm_siborikomi
                                     ClsGloval.kingaku.ToString & ") ) "
                 End If
                 If ClsGloval.beforyear <> 0 Then
+                    If ClsGloval.gdt_kijun = Nothing Then
+                        MessageBox.Show("日付の指定に誤りがあります。" & vbCrLf &
+                                        "確認して入力し直して下さい。")
+                        txt_kijun.Select()
+                        Exit Sub
+                    End If
                     ' Upper end of the period: the day before the base date.
                     Dim dtKijunMae As Date = ClsGloval.gdt_kijun.AddDays(-1)
                     Select Case ClsGloval.gskbn
@@ -705,7 +711,7 @@ Public Class Frm_siborikomi
                     End Select
 
                     '絞込み日付
-                    If sWhereDt <> "" Then sSyohinWhere = sSyohinWhere & "and " & sWhereDt
+                    If sWhereDt <> "" AndAlso sSyohinWhere <> "" Then sSyohinWhere = sSyohinWhere & "and " & sWhereDt
                     ' Closes the IN subquery, so the date condition has to be appended before it.
                     If sSyohinWhere <> "" Then sSyohinWhere = sSyohinWhere & "GROUP BY bubu.Customer_id ) "
                     isAddCondition = True
@@ -784,6 +790,12 @@ Public Class Frm_siborikomi
                                         ClsGloval.kingaku.ToString & ") ) "
                 End If
                 If ClsGloval.beforyear <> 0 Then
+                    If ClsGloval.gdt_kijun = Nothing Then
+                        MessageBox.Show("日付の指定に誤りがあります。" & vbCrLf &
+                                        "確認して入力し直して下さい。")
+                        txt_kijun.Select()
+                        Exit Sub
+                    End If
                     Dim dtKijunMae As Date = ClsGloval.gdt_kijun.AddDays(-1)
                     Select Case ClsGloval.gskbn
                         Case "1"
@@ -1470,7 +1482,11 @@ Public Class Frm_siborikomi
 
         ' 基準日
 
-        txt_kijun.Text = ClsGloval.gdt_kijun.ToString("yyyy/MM/dd")
+        If ClsGloval.gdt_kijun <> Nothing Then
+            txt_kijun.Text = ClsGloval.gdt_kijun.ToString("yyyy/MM/dd")
+        Else
+            txt_kijun.ResetText()
+        End If
 
 
         ' Date, product and purchase sections are enabled only for requesters, matching ue_ok,
