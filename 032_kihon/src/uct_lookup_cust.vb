@@ -158,11 +158,11 @@ Public Class Uct_lookup_cust
          ls_order = FarPoint.Win.Spread.Model.SortIndicator.Descending Then
             'ソート情報の設定（昇順）
             Me.fps_list.Columns(e.Column).SortIndicator = FarPoint.Win.Spread.Model.SortIndicator.Ascending
-            si(0) = New FarPoint.Win.Spread.SortInfo(e.Column, True)
+            si(0) = New FarPoint.Win.Spread.SortInfo(If(e.Column = 0, 14, e.Column), True)
         Else
             'ソート情報の設定（降順）
             Me.fps_list.Columns(e.Column).SortIndicator = FarPoint.Win.Spread.Model.SortIndicator.Descending
-            si(0) = New FarPoint.Win.Spread.SortInfo(e.Column, False)
+            si(0) = New FarPoint.Win.Spread.SortInfo(If(e.Column = 0, 14, e.Column), False)
         End If
         ' Sorts rows 0 through RowCount - 2 only, so the trailing row-count line stays at the
         ' bottom. With 3 customers, RowCount is 4 and rows 0–2 are sorted.
