@@ -98,6 +98,10 @@ Public Class Cls_sollatecdentoiawase
                     dentype += ",'7'"
                 End If
             End If
+            If dentype = "" Then
+                dset.Dispose()
+                Return True
+            End If
 
             mySTR = "SELECT "
             mySTR = mySTR + " toiawase_s, "
@@ -109,7 +113,7 @@ Public Class Cls_sollatecdentoiawase
             If MySqlSelect(mySTR, dset, True) = False Then
                 Return False
             Else
-                If dset.Tables(0).Rows.Count <= 0 Then
+                If dset.Tables(0).DefaultView.ToTable(True, "syubetu").Rows.Count < dentype.Split(","c).Length Then
                     Return False
                 Else
                     For Each row As DataRow In dset.Tables(0).Rows
@@ -430,7 +434,7 @@ Public Class Cls_sollatecdentoiawase
                     ' Cls_CheckDigit for this gyosyacd appended. For example, a stored toiawase
                     ' whose first 11 digits are 10000000009 gives 10000000010 followed by its
                     ' check digit.
-                    toiawasestr = (toiawase + 1).ToString + ch2.checkdigit(gyosyacd, (toiawase + 1).ToString)
+                    toiawasestr = (toiawase + 1).ToString.PadLeft(11, "0"c) + ch2.checkdigit(gyosyacd, (toiawase + 1).ToString)
                     ch2.Dispose()
                     Dim toiawase_e As Long
                     ' If toiawase_e is shorter than 11 characters, toiawase_e stays 0. Every
@@ -443,7 +447,7 @@ Public Class Cls_sollatecdentoiawase
                         End Try
                     End If
                     Dim toiawase_s_int As Long
-                    If 11 <= CDbl(toiawasestr) Then
+                    If 11 <= toiawasestr.Length Then
                         Try
                             toiawase_s_int = CLng(toiawasestr.Substring(0, 11))
                         Catch ex As Exception
