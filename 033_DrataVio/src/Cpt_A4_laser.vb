@@ -331,6 +331,8 @@ Public Class Cpt_A4_laser
                 ' by 10 and the raw margins are added. Example: label 2 has x = 9.9, giving 99 mm
                 ' + leftmargin - 6. The 43 x 12.3 size matches BarSize.
                 e.Graphics.DrawImage(barImage, CSng(x * 10 + leftmargin) - 6, CSng(y * 10 + topmargin) - 1, 43, 12.3F)
+                barImage.Dispose()
+                barcode.Dispose()
 
                 Dim cd1, cd2, cd3 As String
                 cd1 = siwake_cd.Substring(0, 2)
@@ -539,12 +541,16 @@ Public Class Cpt_A4_laser
                 ' hide CheckDigit char
                 barcode_tra.CheckDigit = False
                 ' Set Font of Message
-                barcode_tra.MessageFont = New System.Drawing.Font("Courier New", 7)
+                Dim msgFont As New System.Drawing.Font("Courier New", 7)
+                barcode_tra.MessageFont = msgFont
                 ' Create metafile.
                 Dim image_tra As Image = barcode_tra.CreateMetafile()
                 ' Draw barcode.
 
                 e.Graphics.DrawImage(image_tra, CSng(x * 10 + 39 + leftmargin), CSng(y * 10 + 80 + topmargin), 50, 14)
+                image_tra.Dispose()
+                barcode_tra.Dispose()
+                msgFont.Dispose()
             End If
 
             '受付日付
@@ -626,6 +632,7 @@ Public Class Cpt_A4_laser
                 boxPen.EndCap = Drawing2D.LineCap.NoAnchor
                 ' Draw
                 e.Graphics.DrawRectangle(boxPen, CSng(CType(x, Decimal) * 10 + 60 + leftmargin), CSng(CType(y, Decimal) * 10 + 40 + topmargin), 9, 7)
+                boxPen.Dispose()
 
                 rprt.line(CType(x, Decimal) + 6.0, y + 4.7, CType(x, Decimal) + 6.9, y + 4.1, 0.1)
 
@@ -838,12 +845,16 @@ Public Class Cpt_A4_laser
                 ' hide CheckDigit char
                 barcode_tra.CheckDigit = False
                 ' Set Font of Message
-                barcode_tra.MessageFont = New System.Drawing.Font("Courier New", 7)
+                Dim msgFont As New System.Drawing.Font("Courier New", 7)
+                barcode_tra.MessageFont = msgFont
                 ' Create metafile.
                 Dim image_tra As Image = barcode_tra.CreateMetafile()
                 ' Draw barcode.
 
                 e.Graphics.DrawImage(image_tra, CSng(x * 10 + 39 + leftmargin), CSng(y * 10 + 155 + topmargin), 50, 14)
+                image_tra.Dispose()
+                barcode_tra.Dispose()
+                msgFont.Dispose()
 
             End If
 
