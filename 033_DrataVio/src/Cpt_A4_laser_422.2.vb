@@ -92,11 +92,17 @@ Partial Public Class Cpt_A4_laser_422
                 Dim qrtoiawase As String = ""
                 Dim acceptNo As String = "             "
                 Dim tax As String = ""
+                Dim daibikiStr As String = ""
                 Try
                     ' tax stays blank when the value is missing or not an integer. A value that
                     ' converts is shown with group separators, for example 1234 as "1,234". The
                     ' same tax string is reused in every label and in each QR code.
                     tax = Convert.ToInt64(dr("tax")).ToString("#,##0")
+                Catch ex As Exception
+
+                End Try
+                Try
+                    daibikiStr = Convert.ToInt64(dr("daibiki_amount")).ToString
                 Catch ex As Exception
 
                 End Try
@@ -402,14 +408,13 @@ Partial Public Class Cpt_A4_laser_422
                     Case "1"
                         ' cool_kbn "1" and "2" each turn on a different one of the two flags
                         ' passed here, and any other value leaves both False. The three QR codes
-                        ' on the page use identical arguments. daibiki_amount is converted outside
-                        ' any Try here, so a blank or non-numeric amount ends the page with an
-                        ' exception rather than an empty field.
-                        bcgroup.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip")), qrCodeData, qrCODEmeisyo, False, True, True, Convert.ToInt64(dr("daibiki_amount")).ToString, tax)
+                        ' on the page use identical arguments. A blank or non-numeric
+                        ' daibiki_amount is passed as an empty string, as tax is.
+                        bcgroup.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip")), qrCodeData, qrCODEmeisyo, False, True, True, daibikiStr, tax)
                     Case "2"
-                        bcgroup.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip")), qrCodeData, qrCODEmeisyo, True, False, True, Convert.ToInt64(dr("daibiki_amount")).ToString, tax)
+                        bcgroup.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip")), qrCodeData, qrCODEmeisyo, True, False, True, daibikiStr, tax)
                     Case Else
-                        bcgroup.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip")), qrCodeData, qrCODEmeisyo, False, False, True, Convert.ToInt64(dr("daibiki_amount")).ToString, tax)
+                        bcgroup.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip")), qrCodeData, qrCODEmeisyo, False, False, True, daibikiStr, tax)
                 End Select
 
                 Dim metafile = bcgroup.CreateMetafile
@@ -417,6 +422,8 @@ Partial Public Class Cpt_A4_laser_422
                 ' margins are added. For example, leftmargin 5 with x_ = -0.2 places the code at 5
                 ' - 2 + 59 = 62 mm.
                 e.Graphics.DrawImage(metafile, CSng(x_ * 10 + leftmargin) + 59, CSng(y_ * 10 + topmargin) + 17, 15, 15)
+                metafile.Dispose()
+                bcgroup.Dispose()
                 l.stringCC("↑引受用↑", (x_ + 5.9), (y_ + 3.3), 1.5, 0.2, 6)
                 l.stringCC(qrtoiawase, (x_ + 0.6), (y_ + 7.6), 2.5, 0.5, 7)
 
@@ -436,6 +443,9 @@ Partial Public Class Cpt_A4_laser_422
                     ' stretched. The top is built as y_ * 10 + 83.2 + topmargin, the same sum as
                     ' the other images use.
                     e.Graphics.DrawImage(metafile2, CSng(x_ * 10 + 12 + leftmargin), CSng(y_ * 10) + 83.2F + CSng(topmargin), 62, 12.2F)
+                    metafile2.Dispose()
+                    bc.MessageFont.Dispose()
+                    bc.Dispose()
                 End If
 
                 ' Second label copy, moved about 7.1 to 7.2 units to the right. The offsets are
@@ -669,16 +679,18 @@ Partial Public Class Cpt_A4_laser_422
 
                 Select Case dr("cool_kbn").ToString()
                     Case "1"
-                        bcgroup_2.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip")), qrCodeData, qrCODEmeisyo, False, True, True, Convert.ToInt64(dr("daibiki_amount")).ToString, tax)
+                        bcgroup_2.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip")), qrCodeData, qrCODEmeisyo, False, True, True, daibikiStr, tax)
                     Case "2"
-                        bcgroup_2.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip")), qrCodeData, qrCODEmeisyo, True, False, True, Convert.ToInt64(dr("daibiki_amount")).ToString, tax)
+                        bcgroup_2.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip")), qrCodeData, qrCODEmeisyo, True, False, True, daibikiStr, tax)
                     Case Else
-                        bcgroup_2.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip")), qrCodeData, qrCODEmeisyo, False, False, True, Convert.ToInt64(dr("daibiki_amount")).ToString, tax)
+                        bcgroup_2.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip")), qrCodeData, qrCODEmeisyo, False, False, True, daibikiStr, tax)
                 End Select
 
                 Dim metafile2_ = bcgroup_2.CreateMetafile
                 ' The second copy's QR code sits 128 mm across, 69 mm right of the first.
                 e.Graphics.DrawImage(metafile2_, CSng(x_ * 10 + leftmargin) + 128, CSng(y_ * 10 + topmargin) + 17, 15, 15)
+                metafile2_.Dispose()
+                bcgroup_2.Dispose()
                 l.stringCC("↑引受用↑", (x_ + 12.8), (y_ + 3.3), 1.5, 0.2, 6)
                 l.stringCC(qrtoiawase, (x_ + 11.6), (y_ + 7.5), 2.5, 0.5, 7)
 
@@ -694,6 +706,9 @@ Partial Public Class Cpt_A4_laser_422
                     Dim metafile2_3 = bc.CreateMetafile
                     ' The second tracking barcode is moved 71 mm right of the first.
                     e.Graphics.DrawImage(metafile2_3, CSng(x_ * 10 + 12 + 71 + leftmargin), CSng(y_ * 10) + 83.2F + CSng(topmargin), 62, 12.2F)
+                    metafile2_3.Dispose()
+                    bc.MessageFont.Dispose()
+                    bc.Dispose()
                 End If
 
                 ' Third label copy, moved 13.9 units right. Its sender line below also adds the
@@ -1012,13 +1027,12 @@ Partial Public Class Cpt_A4_laser_422
                 ' Digits of the cash-on-delivery amount go into tmp_janCode in reverse, starting
                 ' at index 1, and index 0 always stays empty. For example, 12345 gives (1)="5",
                 ' (2)="4", (3)="3", (4)="2", (5)="1", while (6) and (7) stay "". An eighth or
-                ' later digit falls outside the array and is dropped by the empty Catch. This
-                ' Convert.ToInt64 call is not inside a Try, so daibiki_amount must be numeric
-                ' here.
-                strLen = Len(BlankCheckValue(Convert.ToInt64(dr("daibiki_amount"))).ToString)
+                ' later digit falls outside the array and is dropped by the empty Catch. A blank
+                ' or non-numeric daibiki_amount leaves every box empty.
+                strLen = Len(BlankCheckValue(daibikiStr).ToString)
                 For k = 0 To strLen - 1
                     Try
-                        tmp_janCode(k + 1) = Mid(BlankCheckValue(Convert.ToInt64(dr("daibiki_amount"))).ToString, strLen - k, 1)
+                        tmp_janCode(k + 1) = Mid(BlankCheckValue(daibikiStr).ToString, strLen - k, 1)
                     Catch ex As Exception
 
                     End Try
@@ -1087,6 +1101,9 @@ Partial Public Class Cpt_A4_laser_422
                     Dim metafile2_6 = bc.CreateMetafile
                     ' The tracking barcode for the payment strip, 86 mm right and 153 mm down.
                     e.Graphics.DrawImage(metafile2_6, CSng(x_ * 10 + 86 + leftmargin), CSng(y_ * 10) + 153.0F + CSng(topmargin), 62, 12.2F)
+                    metafile2_6.Dispose()
+                    bc.MessageFont.Dispose()
+                    bc.Dispose()
                 End If
 
                 ' Amount boxes: tmp_janCode(7) is leftmost and (1) rightmost, so the amount is
@@ -1370,6 +1387,8 @@ Partial Public Class Cpt_A4_laser_422
                     ' Drawn 103 mm right and 227 mm down from the page origin, plus the margins,
                     ' in a 35 by 10 box that matches BarSize.
                     e.Graphics.DrawImage(metaFile3, CSng(x_ * 10 + leftmargin) + 103, CSng(y_ * 10 + topmargin) + 227, 35, 10)
+                    metaFile3.Dispose()
+                    barCode.Dispose()
                     Dim aki1 As String
                     Dim aki2 As String
                     Dim aki3 As String
@@ -1588,16 +1607,18 @@ Partial Public Class Cpt_A4_laser_422
 
                 Select Case dr("cool_kbn").ToString()
                     Case "1"
-                        bcgroup_3.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip")), qrCodeData, qrCODEmeisyo, False, True, True, Convert.ToInt64(dr("daibiki_amount")).ToString, tax)
+                        bcgroup_3.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip")), qrCodeData, qrCODEmeisyo, False, True, True, daibikiStr, tax)
                     Case "2"
-                        bcgroup_3.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip")), qrCodeData, qrCODEmeisyo, True, False, True, Convert.ToInt64(dr("daibiki_amount")).ToString, tax)
+                        bcgroup_3.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip")), qrCodeData, qrCODEmeisyo, True, False, True, daibikiStr, tax)
                     Case Else
-                        bcgroup_3.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip")), qrCodeData, qrCODEmeisyo, False, False, True, Convert.ToInt64(dr("daibiki_amount")).ToString, tax)
+                        bcgroup_3.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip")), qrCodeData, qrCODEmeisyo, False, False, True, daibikiStr, tax)
                 End Select
 
                 Dim metafile2_7 = bcgroup_3.CreateMetafile
                 ' The third QR code, in the bottom-right label, 126 mm across and 238 mm down.
                 e.Graphics.DrawImage(metafile2_7, CSng(x_ * 10 + leftmargin) + 126, CSng(y_ * 10 + topmargin) + 238, 15, 15)
+                metafile2_7.Dispose()
+                bcgroup_3.Dispose()
                 l.stringCC("↑引受用↑", (x_ + 12.6), (y_ + 25.3), 1.5, 0.2, 6)
                 If toiawaseNo <> "" Then
                     Dim bc As GcBarCode
@@ -1612,6 +1633,9 @@ Partial Public Class Cpt_A4_laser_422
                     ' The last tracking barcode, 141 mm across and 266 mm down, below the
                     ' bottom-right label.
                     e.Graphics.DrawImage(metafile2_8, CSng(x_ * 10 + 141 + leftmargin), CSng(y_ * 10) + 266.0F + CSng(topmargin), 62, 12.2F)
+                    metafile2_8.Dispose()
+                    bc.MessageFont.Dispose()
+                    bc.Dispose()
                 End If
             Else
                 Exit For
