@@ -494,7 +494,7 @@ Partial Public Class Cpt_A4_laser_424
             ' time.
             barcode = New GrapeCity.Win.BarCode.GcBarCode()
 
-            barcode.Type = GrapeCity.Win.BarCode.ValueType.BarType.DataMatrix10
+            barcode.Type = GrapeCity.Win.BarCode.ValueType.BarType.QRCode
             barcode.QRCode.ErrorLevel = GrapeCity.Win.BarCode.Options.QRCode.EnumErrorLevel.Default
             barcode.QRCode.Version = 4
             barcode.QRCode.Model = GrapeCity.Win.BarCode.Options.QRCode.EnumModel.Model2
@@ -528,6 +528,7 @@ Partial Public Class Cpt_A4_laser_424
             ' leftmargin 0 puts the QR at x = -2 + 143 = 141 mm. The 35 mm symbol is scaled down
             ' to a 15 mm square here.
             e.Graphics.DrawImage(img, CSng(taskm_dx * 10 + leftmargin) + 143, CSng(taskm_dy * 10 + topmargin) + 15, 15, 15)
+            img.Dispose()
 
             list.stringCC("↑引受用↑", taskm_dx + 14.3, taskm_dy + 3.0, 1.5, 0.2, 6)
 
@@ -750,6 +751,7 @@ Partial Public Class Cpt_A4_laser_424
                 ' The NW7 code is drawn at 62 x 12.2 mm, its generated size, so it is not
                 ' stretched. The large section draws it at 12 mm high.
                 e.Graphics.DrawImage(imgNw, CSng(taskm_dx * 10 + 107 + leftmargin), CSng(taskm_dy * 10 + 58 + topmargin), 62, 12.2F)
+                imgNw.Dispose()
             End If
 
             '顧客コードQR
@@ -759,7 +761,7 @@ Partial Public Class Cpt_A4_laser_424
             Dim barcodeQR_custA As GrapeCity.Win.BarCode.GcBarCode
             barcodeQR_custA = New GrapeCity.Win.BarCode.GcBarCode()
 
-            barcodeQR_custA.Type = GrapeCity.Win.BarCode.ValueType.BarType.DataMatrix10
+            barcodeQR_custA.Type = GrapeCity.Win.BarCode.ValueType.BarType.QRCode
 
             barcodeQR_custA.QRCode.ErrorLevel = GrapeCity.Win.BarCode.Options.QRCode.EnumErrorLevel.Default
             barcodeQR_custA.QRCode.Model = GrapeCity.Win.BarCode.Options.QRCode.EnumModel.Model2
@@ -782,6 +784,7 @@ Partial Public Class Cpt_A4_laser_424
                 Dim imgA As Image = barcodeQR_custA.CreateMetafile()
 
                 e.Graphics.DrawImage(imgA, CSng(taskm_dx * 10 + leftmargin) + 172, CSng(taskm_dy * 10 + topmargin) + 55, 15, 15)
+                imgA.Dispose()
 
                 list.stringCC("↑顧客ｺｰﾄﾞ↑", taskm_dx + 17.2, taskm_dy + 7.0, 1.5, 0.3, 6)
             End If
@@ -826,6 +829,7 @@ Partial Public Class Cpt_A4_laser_424
             Dim img2 As Image = barcode.CreateMetafile()
 
             e.Graphics.DrawImage(img2, CSng(taskm_dx * 10 + leftmargin) + 90, CSng(taskm_dy * 10 + topmargin) + 95, 15, 15)
+            img2.Dispose()
 
             list.stringCC("↑引受用↑", taskm_dx + 9.0, taskm_dy + 11.1, 1.5, 0.2, 6)
 
@@ -973,6 +977,7 @@ Partial Public Class Cpt_A4_laser_424
                 Dim imgNw2 As Image = newbarcode.CreateMetafile()
 
                 e.Graphics.DrawImage(imgNw2, CSng(taskm_dx * 10) + 86 + CSng(leftmargin), CSng(taskm_dy * 10 + 166 + topmargin), 62, 12.2F)
+                imgNw2.Dispose()
             End If
 
             If strCustQr <> "" Then
@@ -980,6 +985,7 @@ Partial Public Class Cpt_A4_laser_424
                 Dim imgA2 As Image = barcodeQR_custA.CreateMetafile()
 
                 e.Graphics.DrawImage(imgA2, CSng(taskm_dx * 10 + leftmargin) + 164, CSng(taskm_dy * 10 + topmargin) + 164, 15, 15)
+                imgA2.Dispose()
 
                 list.stringCC("↑顧客ｺｰﾄﾞ↑", taskm_dx + 16.4, taskm_dy + 17.8, 1.5, 0.3, 6)
             End If
@@ -1022,6 +1028,8 @@ Partial Public Class Cpt_A4_laser_424
                 Dim img39 As Image = bar39.CreateMetafile()
 
                 e.Graphics.DrawImage(img39, CSng(taskm_dx * 10 + leftmargin) + 48, CSng(taskm_dy * 10 + topmargin) + 200, 35, 8)
+                img39.Dispose()
+                bar39.Dispose()
 
                 Dim strPackCode1 As String
                 Dim strPackCode2 As String
@@ -1154,6 +1162,7 @@ Partial Public Class Cpt_A4_laser_424
             Dim img3 As Image = barcode.CreateMetafile()
 
             e.Graphics.DrawImage(img3, CSng(taskm_dx * 10 + leftmargin) + 70, CSng(taskm_dy * 10 + topmargin) + 213, 15, 15)
+            img3.Dispose()
 
             list.stringCC("↑引受用↑", taskm_dx + 7.0, taskm_dy + 22.9, 1.5, 0.2, 6)
 
@@ -1163,6 +1172,7 @@ Partial Public Class Cpt_A4_laser_424
                 img4 = barcodeQR_custA.CreateMetafile()
 
                 e.Graphics.DrawImage(img4, CSng(taskm_dx * 10 + leftmargin) + 70, CSng(taskm_dy * 10 + topmargin) + 235, 15, 15)
+                img4.Dispose()
 
                 list.stringCC("↑顧客ｺｰﾄﾞ↑", taskm_dx + 7.0, taskm_dy + 25.0, 1.5, 0.2, 6)
 
@@ -1172,6 +1182,7 @@ Partial Public Class Cpt_A4_laser_424
                 Dim imgNw3 As Image = newbarcode.CreateMetafile()
 
                 e.Graphics.DrawImage(imgNw3, CSng(taskm_dx * 10 + 14 + leftmargin), CSng(taskm_dy * 10) + 282 + CSng(topmargin), 62, 12)
+                imgNw3.Dispose()
 
             End If
             ' Same 12-character rule as the other inquiry-number blocks. A shorter value throws
@@ -1309,6 +1320,7 @@ Partial Public Class Cpt_A4_laser_424
             Dim img5 As Image = barcode.CreateMetafile()
 
             e.Graphics.DrawImage(img5, CSng(taskm_dx * 10 + leftmargin) + 130, CSng(taskm_dy * 10 + topmargin) + 212, 15, 15)
+            img5.Dispose()
 
             list.stringCC("↑引受用↑", taskm_dx + 13.0, taskm_dy + 22.7, 1.5, 0.2, 6)
 
@@ -1316,6 +1328,7 @@ Partial Public Class Cpt_A4_laser_424
                 Dim img6 As Image = barcodeQR_custA.CreateMetafile()
 
                 e.Graphics.DrawImage(img6, CSng(taskm_dx * 10 + leftmargin) + 130, CSng(taskm_dy * 10 + topmargin) + 233, 15, 15)
+                img6.Dispose()
 
                 list.stringCC("↑顧客ｺｰﾄﾞ↑", taskm_dx + 13.0, taskm_dy + 24.8, 1.5, 0.2, 6)
 
@@ -1378,6 +1391,8 @@ Partial Public Class Cpt_A4_laser_424
                 Dim imgNw4 As Image = newbarcode.CreateMetafile()
 
                 e.Graphics.DrawImage(imgNw4, CSng(taskm_dx * 10 + 117 + leftmargin), CSng(taskm_dy * 10) + 282 + CSng(topmargin), 62, 12)
+                imgNw4.Dispose()
+                newbarcode.MessageFont.Dispose()
 
             End If
 
@@ -1457,6 +1472,9 @@ Partial Public Class Cpt_A4_laser_424
 
             ' iPage is 0, so taskm_dx does not change between rows. Because only one row fits per
             ' page, the next label starts from the same offsets on a fresh sheet.
+            barcode.Dispose()
+            newbarcode.Dispose()
+            barcodeQR_custA.Dispose()
             lineNo += 1
             If Not (lineNo > taskm_t_line) Then
                 taskm_dx = taskm_dx + iPage
