@@ -235,8 +235,8 @@ Partial Public Class Cpt_A4_laser_424
                 fixpds = New DataSet
                 fixpds.ReadXml(My.Application.Info.DirectoryPath & "\fixyprint.xml")
                 If fixpds.Tables.Count > 0 Then
-                    ' A row without one of these columns throws. The exception is swallowed below,
-                    ' so the list may hold only the items read before the failure.
+                    ' A row without one of these columns throws. The Catch below then empties the
+                    ' list and shows the error, so a partly filled list is not used.
                     For Each r As DataRow In fixpds.Tables(0).Rows
                         ' Only rows whose prtno is "166" are kept. All other rows in the file are
                         ' ignored.
@@ -262,7 +262,8 @@ Partial Public Class Cpt_A4_laser_424
                 fixpds.Dispose()
             End If
         Catch ex As Exception
-
+            fixprintdata.Clear()
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
