@@ -842,6 +842,9 @@ Public Class Cpt_A4_laser_747
                 If mode748 Then
                     e.Graphics.DrawImage(img, CSng(x * 10 + Me.leftmargin) + 111, CSng(y * 10 + Me.topmargin) + 15 + CSng(yoffset * 10), 40, 12.2F)
                 End If
+                img.Dispose()
+                gc.MessageFont.Dispose()
+                gc.Dispose()
             End If
 
             '仕訳コードの表示
@@ -890,6 +893,9 @@ Public Class Cpt_A4_laser_747
                     e.Graphics.DrawImage(img, CSng(x * 10) + 157 + CSng(Me.leftmargin), CSng(y * 10) + 15 + CSng(Me.topmargin) + CSng(yoffset * 10), 45, 12.2F)
                     e.Graphics.DrawImage(img, CSng(x * 10) + 157 + CSng(Me.leftmargin) + CSng(xoffset * 10), CSng(y * 10) + 15 + CSng(Me.topmargin) + CSng(yoffset * 10), 45, 12.2F)
                 End If
+                img.Dispose()
+                gc.MessageFont.Dispose()
+                gc.Dispose()
             End If
 
             ' 出荷支社
@@ -1170,7 +1176,9 @@ Public Class Cpt_A4_laser_747
                     e.Graphics.DrawImage(img, CSng(x * 10 + Me.leftmargin) + 185, CSng(y * 10 + Me.topmargin) + 125 + CSng(yoffset * 10), 15, 15)
                     list.stringCC("↑顧客ｺｰﾄﾞ↑", x + 18.5, y + 14 + yoffset, 1.5, 0.2, 6)
                 End If
+                img.Dispose()
             End If
+            qrdata.Dispose()
 
 
 
@@ -1249,6 +1257,8 @@ Public Class Cpt_A4_laser_747
                 e.Graphics.DrawImage(img2, CSng(x * 10 + Me.leftmargin) + 165, CSng(y * 10 + Me.topmargin) + 125 + CSng(yoffset * 10), 15, 15)
                 list.stringCC("↑引受用↑", x + 16.5, y + 14 + yoffset, 1.5, 0.2, 6)
             End If
+            img2.Dispose()
+            ypriqr.Dispose()
 
             Try
                 ' Overlay entries are drawn relative to this label's origin, on the top half only.
