@@ -162,6 +162,7 @@ Partial Public Class Cpt_A4_laser_780_ver2
                     ' gives -0.5 * 10 + 0 + 45 = 40 mm. The drawn size comes from the last two
                     ' arguments.
                     e.Graphics.DrawImage(imgBarCode, Convert.ToSingle(line_v * 10 + leftmargin) + 45, Convert.ToSingle(line_h * 10 + topmargin) + 15.5F, 35, 10)
+                    imgBarCode.Dispose()
 
                     ' Example: "123456" prints as "12-34" with "-56" beside it.
                     strkei_can = soeji.Substring(0, 2)
@@ -551,6 +552,7 @@ Partial Public Class Cpt_A4_laser_780_ver2
                 ' Drawn 15 by 15 millimetres whatever BarSize says, since DrawImage scales the
                 ' metafile to the size it is given.
                 e.Graphics.DrawImage(imgQr, Convert.ToSingle(line_v * 10 + leftmargin) + 131, Convert.ToSingle(line_h * 10 + topmargin) + 39, 15, 15)
+                imgQr.Dispose()
                 BtmPrint.stringCC("↑引受用↑", line_v + 13.1, line_h + 5.6, 1.5, 0.2, 6)
 
                 If myRow("nosi_print_kbn").ToString() = "1" Then strTemp = strTemp + vbCrLf + BlankCheckValue(myRow("nosi"), TypeS.Str)
@@ -588,6 +590,9 @@ Partial Public Class Cpt_A4_laser_780_ver2
                     ' Placed 84 millimetres right of and 88.1 millimetres below the label
                     ' origin. The 62 by 12.2 size given to DrawImage decides the printed size.
                     e.Graphics.DrawImage(imgToiawase, Convert.ToSingle(line_v * 10 + 84 + leftmargin), Convert.ToSingle(line_h * 10) + 88.1F + Convert.ToSingle(topmargin), 62.0F, 12.2F)
+                    imgToiawase.Dispose()
+                    toiawaseBarcode.MessageFont.Dispose()
+                    toiawaseBarcode.Dispose()
                 End If
 
                 '----------------------------------
@@ -737,10 +742,12 @@ Partial Public Class Cpt_A4_laser_780_ver2
                     kokyakuBarcode.Value = strKokyaku
                     imgKokyaku = kokyakuBarcode.CreateMetafile()
                     e.Graphics.DrawImage(imgKokyaku, Convert.ToSingle(line_v * 10 + leftmargin) + 59, Convert.ToSingle(line_h * 10 + topmargin) + 121.1F, 15, 15)
+                    imgKokyaku.Dispose()
                     BtmPrint.stringCC("↑顧客ｺｰﾄﾞ↑", line_v + 5.9, line_h + 13.7, 1.5, 0.2, 6)
                 End If
                 imgQr2 = qrBarcode.CreateMetafile()
                 e.Graphics.DrawImage(imgQr2, Convert.ToSingle(line_v * 10 + leftmargin) + 59, Convert.ToSingle(line_h * 10 + topmargin + 142), 15, 15)
+                imgQr2.Dispose()
                 BtmPrint.stringCC("↑引受用↑", line_v + 5.9, line_h + 15.7, 1.5, 0.2, 6)
                 BtmPrint.line(line_v + 0.9, line_h + 15.0, line_v + 5.8, line_h + 15.0, 0.1)
 
@@ -846,6 +853,9 @@ Partial Public Class Cpt_A4_laser_780_ver2
                     toiawaseBarcode2.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(62.0F, 12.2F)
                     imgToiawase2 = toiawaseBarcode2.CreateMetafile()
                     e.Graphics.DrawImage(imgToiawase2, Convert.ToSingle(line_v * 10) + 11.2F + Convert.ToSingle(leftmargin), Convert.ToSingle(line_h * 10) + 190.3F + Convert.ToSingle(topmargin), 62.1F, 12.2F)
+                    imgToiawase2.Dispose()
+                    toiawaseBarcode2.MessageFont.Dispose()
+                    toiawaseBarcode2.Dispose()
                 End If
 
                 '----------------------------------
