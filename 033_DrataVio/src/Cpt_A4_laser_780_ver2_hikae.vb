@@ -165,8 +165,8 @@ Partial Public Class Cpt_A4_laser_780_ver2_hikae
 
         '印字調整へ変更 21/09/03対応
         Try
-            ' Any exception in this block is swallowed; rows added before the error stay in
-            ' fixprintdata, so the list can be partly filled.
+            ' On any exception in this block fixprintdata is emptied and the error is shown, so
+            ' a partly filled list is not used.
             If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\fixyprint.xml") = True Then
                 fixprintdata.Clear()
                 Dim test As New DataSet
@@ -197,6 +197,8 @@ Partial Public Class Cpt_A4_laser_780_ver2_hikae
                 test.Dispose()
             End If
         Catch ex As Exception
+            fixprintdata.Clear()
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
