@@ -197,7 +197,8 @@ Partial Public Class Cpt_A4_laser_780_ver2_hikae_brabevik
 
             End If
         Catch ex As Exception
-
+            fixprintdata.Clear()
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
