@@ -18,7 +18,7 @@ Public Class Cpt_A4_laser_782
     ''' <summary>
     ''' Current page number, reset to 1 when a job ends; compared with ToPage when printing.
     ''' </summary>
-    Public il_page As Integer
+    Public il_page As Integer = 1
     Public il_totalpage As Integer
     Public ag_status As Boolean = True
     ''' <summary>
@@ -273,6 +273,7 @@ Public Class Cpt_A4_laser_782
                 ' Drawn at 12 + 40 = 52 mm across and -13 + 16 = 3 mm down plus margins, at 35 ×
                 ' 10 mm, the same size as BarSize.
                 e.Graphics.DrawImage(_img2, Convert.ToSingle((setxCal * 10) + leftmargin) + 40, Convert.ToSingle((setyCal * 10) + topmargin) + 16, 35, 10)
+                _img2.Dispose()
                 '仕分けコード
                 before2 = siwakeStr.Substring(0, 2)
                 before3 = siwakeStr.Substring(2, 2)
@@ -678,6 +679,7 @@ Public Class Cpt_A4_laser_782
             ' mm square. The label below spans helper x 14.5 to 16.0 at y 5.7, which is the same
             ' 15 mm width just under the code.
             e.Graphics.DrawImage(_img, Convert.ToSingle((setxCal * 10) + leftmargin) + 133, Convert.ToSingle((setyCal * 10) + topmargin) + 54.2F, 15, 15)
+            _img.Dispose()
             '↑引受用↑
             blListDraw.stringCC("↑引受用↑", setxCal + 13.3, setyCal + 7.0, 1.5, 0.2, 6)
 
@@ -755,10 +757,13 @@ Public Class Cpt_A4_laser_782
                 _cbc2.Value = "A" & drowMoto.Item("toiawase").ToString & "A"
                 _cbc2.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Mm
                 _cbc2.CheckDigit = False
-                _cbc2.MessageFont = New System.Drawing.Font("ＭＳ ゴシック", 8)
+                Dim _font2 As New System.Drawing.Font("ＭＳ ゴシック", 8)
+                _cbc2.MessageFont = _font2
                 _cbc2.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(62, 12.2)
                 Dim _img2 As Image = _cbc2.CreateMetafile()
                 e.Graphics.DrawImage(_img2, Convert.ToSingle((setxCal * 10) + 86 + leftmargin), Convert.ToSingle(setyCal * 10) + 100.7F + Convert.ToSingle(topmargin), 62, 12.2F)
+                _img2.Dispose()
+                _font2.Dispose()
             End If
 
 
@@ -936,6 +941,7 @@ Public Class Cpt_A4_laser_782
             ' Drawn at 12 + 223 = 235 mm across and -13 + 34.4 = 21.4 mm down. Its label sits at
             ' helper x 23.5, y 3.7, directly beneath it.
             e.Graphics.DrawImage(_img4, Convert.ToSingle((setxCal * 10) + leftmargin) + 223, Convert.ToSingle((setyCal * 10) + topmargin) + 34.4F, 15, 15)
+            _img4.Dispose()
             '↑引受用↑
             blListDraw.stringCC("↑引受用↑", setxCal + 22.3, setyCal + 5.0, 1.5, 0.2, 6)
 
@@ -1045,12 +1051,15 @@ Public Class Cpt_A4_laser_782
                 _cbc5.Value = "A" & drowMoto.Item("toiawase").ToString & "A"
                 _cbc5.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Mm
                 _cbc5.CheckDigit = False
-                _cbc5.MessageFont = New System.Drawing.Font("ＭＳ ゴシック", 8)
+                Dim _font5 As New System.Drawing.Font("ＭＳ ゴシック", 8)
+                _cbc5.MessageFont = _font5
                 _cbc5.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(62, 12.2)
                 Dim _img5 As Image = _cbc5.CreateMetafile()
                 ' Drawn at 12 + 174.2 = 186.2 mm across at the same height as the centre barcode,
                 ' 62.1 mm wide against a 62 mm BarSize.
                 e.Graphics.DrawImage(_img5, Convert.ToSingle(setxCal * 10) + 174.2F + Convert.ToSingle(leftmargin), Convert.ToSingle(setyCal * 10) + 100.7F + Convert.ToSingle(topmargin), 62.1F, 12.2F)
+                _img5.Dispose()
+                _font5.Dispose()
             End If
 
             'お届け先枠、右下
