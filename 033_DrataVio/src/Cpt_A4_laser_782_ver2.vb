@@ -229,6 +229,8 @@ Partial Public Class Cpt_A4_laser_782_ver2
                 ds.Dispose()
             End If
         Catch ex As Exception
+            fixprintdata.Clear()
+            MsgBox("レイアウト設定ファイルを読み込めませんでした。" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
 
         End Try
 
