@@ -640,6 +640,9 @@ Public Class Cpt_A4_laser_785
                     Dim a_img As Image = gcbarcode.CreateMetafile()
                     ' Drawn once, 111 mm right and 13 mm down from the origin, at 40 × 12.2 mm.
                     e.Graphics.DrawImage(a_img, CSng((mm20 * 10) + leftmargin) + 111, CSng((margintate * 10) + topmargin) + 13, 40, 12.2F)
+                    a_img.Dispose()
+                    gcbarcode.MessageFont.Dispose()
+                    gcbarcode.Dispose()
                 End If
 
                 If BlankCheckValue(dr.Item("siwake_cd").ToString, TypeS.Str) = "" Then
@@ -673,6 +676,9 @@ Public Class Cpt_A4_laser_785
                     e.Graphics.DrawImage(a_img, CSng(mm20 * 10) + 157 + CSng(leftmargin), CSng(margintate * 10) + 13 + CSng(topmargin), 45, 12.2F)
                     ' The second copy sits 100 mm further left (paddingval times 10).
                     e.Graphics.DrawImage(a_img, CSng(mm20 * 10) + 157 + CSng(leftmargin) + CSng(paddingval * 10), CSng(margintate * 10) + 13 + CSng(topmargin), 45, 12.2F)
+                    a_img.Dispose()
+                    gcbarcode.MessageFont.Dispose()
+                    gcbarcode.Dispose()
                 End If
                 Dim bar_text As String = ""
                 If BlankCheckValue(dr.Item("kok1"), TypeS.Str).ToString <> "" And BlankCheckValue(dr.Item("kok2"), TypeS.Str).ToString <> "" And BlankCheckValue(dr.Item("kok3"), TypeS.Str).ToString <> "" And BlankCheckValue(dr.Item("kok4"), TypeS.Str).ToString <> "" Then bar_text = BlankCheckValue(dr.Item("kok1"), TypeS.Str).ToString & "-" & BlankCheckValue(dr.Item("kok2"), TypeS.Str).ToString & "-" & BlankCheckValue(dr.Item("kok3"), TypeS.Str).ToString & "-" & BlankCheckValue(dr.Item("kok4"), TypeS.Str).ToString
@@ -696,7 +702,9 @@ Public Class Cpt_A4_laser_785
                     Dim a_img_qr As Image = gc.CreateMetafile()
                     e.Graphics.DrawImage(a_img_qr, CSng((mm20 * 10) + leftmargin) + 185, CSng((margintate * 10) + topmargin) + 83, 15, 15)
                     MyCls.stringCC("↑顧客ｺｰﾄﾞ↑", mm20 + 18.5, margintate + 9.8, 1.5, 0.2, 6)
+                    a_img_qr.Dispose()
                 End If
+                gc.Dispose()
 
                 ' Empty when the delivery date is not printed or is missing. Otherwise the date is
                 ' formatted as yyyyMMdd.
@@ -753,6 +761,8 @@ Public Class Cpt_A4_laser_785
 
                 Dim a_img_qr1 As Image = gc1.CreateMetafile()
                 e.Graphics.DrawImage(a_img_qr1, CSng((mm20 * 10) + leftmargin) + 165, CSng((margintate * 10) + topmargin) + 102, 15, 15)
+                a_img_qr1.Dispose()
+                gc1.Dispose()
                 MyCls.stringCC("↑引受用↑", mm20 + 16.5, margintate + 11.7, 1.5, 0.2, 6)
 
                 ' Fixed items use the same origin as the label. Each item has its own Try, so a
