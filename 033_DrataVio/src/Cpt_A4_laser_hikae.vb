@@ -344,6 +344,8 @@ Public Class Cpt_A4_laser_hikae
                         (bimg1, CType(((w + wmargin) * 10 + leftmargin), Single) - 6, CType((l * 10 + topmargin), Single) - 1, 43, 12.3!)
                 e.Graphics.DrawImage _
                         (bimg1, CType(((w + wmargin * 2) * 10 + leftmargin), Single) - 6, CType((l * 10 + topmargin), Single) - 1, 43, 12.3!)
+                bimg1.Dispose()
+                gcBarCode1.Dispose()
 
                 ' The code is shown in pairs, so "234567" prints as "23-45-67", above a short
                 ' underline.
@@ -581,7 +583,8 @@ Public Class Cpt_A4_laser_hikae
                 gcBarCode2.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
 
                 gcBarCode2.CheckDigit = False
-                gcBarCode2.MessageFont = New Font("Courier New", 7)
+                Dim msgFont2 As New Font("Courier New", 7)
+                gcBarCode2.MessageFont = msgFont2
 
                 Dim bimg2 As System.Drawing.Image
                 bimg2 = gcBarCode2.CreateMetafile()
@@ -595,6 +598,9 @@ Public Class Cpt_A4_laser_hikae
 
                 e.Graphics.DrawImage _
                         (bimg2, CType(((w + wmargin) * 10 + 39 + leftmargin), Single), CType((l * 10 + 80 + topmargin), Single), 50.0!, 14.0!)
+                bimg2.Dispose()
+                gcBarCode2.Dispose()
+                msgFont2.Dispose()
 
                 ls.stringLC("お問合せ伝票番号", w + wmargin * 2 + 3.9, l + 7.7, 9, 5, 0.5)
                 ls.stringLC(str3.Substring(0, 4) & "-" & str3.Substring(4, 4) & "-" & str3.Substring(8, 4), w + wmargin * 2 + 3.9, l + 8.0, 18, 5, 1.2)
@@ -748,6 +754,7 @@ Public Class Cpt_A4_laser_hikae
                 ls.stringCC("口", w + wmargin * 2 + 6.9, l + 4.6, 0.6, 0.3, 6)
                 ls.stringCC(drow.Item("kogutisu").ToString, w + wmargin * 2 + 6.0, l + 4.1, 0.5, 0.4, 9)
                 ls.stringCC(drow.Item("maisu").ToString, w + wmargin * 2 + 6.4, l + 4.4, 0.6, 0.4, 9)
+                bp.Dispose()
 
             End If
 
@@ -1001,7 +1008,8 @@ Public Class Cpt_A4_laser_hikae
                 gcBarCode3.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
 
                 gcBarCode3.CheckDigit = False
-                gcBarCode3.MessageFont = New Font("Courier New", 7)
+                Dim msgFont3 As New Font("Courier New", 7)
+                gcBarCode3.MessageFont = msgFont3
 
                 Dim bimg3 As System.Drawing.Image
                 bimg3 = gcBarCode3.CreateMetafile()
@@ -1014,6 +1022,9 @@ Public Class Cpt_A4_laser_hikae
 
                 e.Graphics.DrawImage _
                         (bimg3, CType(((w + wmargin) * 10 + 39 + leftmargin), Single), CType((l * 10 + 155 + topmargin), Single), 50.0!, 14.0!)
+                bimg3.Dispose()
+                gcBarCode3.Dispose()
+                msgFont3.Dispose()
 
                 ls.stringLC("お問合せ伝票番号", w + wmargin * 2 + 3.9, l + 15.2, 9, 5, 0.5)
                 ls.stringLC(str3.Substring(0, 4) & "-" & str3.Substring(4, 4) & "-" & str3.Substring(8, 4), w + wmargin * 2 + 3.9, l + 15.5, 18, 5, 1.2)
@@ -1150,7 +1161,7 @@ Public Class Cpt_A4_laser_hikae
             ' Real printing stops after ToPage. It then resets key, il_page and printStart so the
             ' next job starts at row 0, and il_totalpage keeps the page count.
             If Not pagePreViewFlg Then
-                If il_page > e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange = PrintRange.SomePages AndAlso il_page > e.PageSettings.PrinterSettings.ToPage Then
                     e.HasMorePages = False
                     key = 0
                     il_totalpage = il_page
