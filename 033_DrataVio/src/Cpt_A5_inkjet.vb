@@ -32,7 +32,7 @@ Public Class Cpt_A5_inkjet
     ''' <summary>
     ''' Current page number, counted from 1 and compared with the FromPage and ToPage settings.
     ''' </summary>
-    Public il_page As Integer
+    Public il_page As Integer = 1
     Public il_totalpage As Integer
     Public ag_status As Boolean = True
     ''' <summary>
@@ -463,6 +463,9 @@ Public Class Cpt_A5_inkjet
                         image = gc.CreateMetafile()
 
                         e.Graphics.DrawImage(image, line_x * 10 + 120 + leftmargin, line_y * 10 + 111 + topmargin, 57, 13)
+                        image.Dispose()
+                        gc.MessageFont.Dispose()
+                        gc.Dispose()
                         ' Three horizontal and five vertical lines form four equal cells, each 1.5
                         ' units wide, with a top row half the height of the row below it.
                         pcls.line(line_x + 14, line_y + 12.4, line_x + 20, line_y + 12.4, 0.1)
@@ -546,6 +549,8 @@ Public Class Cpt_A5_inkjet
                 '--- Metafileオブジェクトの取得 
                 image = gc.CreateMetafile()
                 e.Graphics.DrawImage(image, line_x * 10 + leftmargin + 7, line_y * 10 + topmargin - 1.0F, 44, 12.3F)
+                image.Dispose()
+                gc.Dispose()
                 ' tmpFont is reused here for the first pair of characters. The font name was
                 ' already handed to pcls above, so this reassignment does not change the
                 ' lettering. Example: "993999" prints as 99-39-99.
@@ -906,6 +911,9 @@ Public Class Cpt_A5_inkjet
                 '--- Metafileオブジェクトの取得 
                 image = gc.CreateMetafile()
                 e.Graphics.DrawImage(image, line_x * 10 + 49 + leftmargin, line_y * 10 + 76 + topmargin, 57, 13)
+                image.Dispose()
+                gc.MessageFont.Dispose()
+                gc.Dispose()
             End If
 
             If dr("ukedt_print_kbn").ToString = "1" Then
@@ -1223,6 +1231,9 @@ Public Class Cpt_A5_inkjet
                 '--- Metafileオブジェクトの取得 
                 image = gc.CreateMetafile()
                 e.Graphics.DrawImage(image, line_x * 10 + 146 + leftmargin, line_y * 10 + 56 + topmargin, 56, 11.5F)
+                image.Dispose()
+                gc.MessageFont.Dispose()
+                gc.Dispose()
             End If
 
             If dr("ukedt_print_kbn").ToString = "1" Then
@@ -1362,9 +1373,10 @@ Public Class Cpt_A5_inkjet
             ' holds one row, entry n is simply n.
             If pagePreViewFlg Then pageStartKey.Add(key)
             If pagePreViewFlg = False Then
-                ' Printing stops once il_page passes ToPage. The state is then reset exactly as at
-                ' the normal end, so the next run starts at row 0.
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                ' With a page range, printing stops once il_page passes ToPage. The state is then
+                ' reset exactly as at the normal end, so the next run starts at row 0.
+                If e.PageSettings.PrinterSettings.PrintRange <> Printing.PrintRange.SomePages _
+                    OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     ' Cleared so the FromPage jump at the top is taken only once, on the first
                     ' page of a run.
                     printStart = False
