@@ -415,6 +415,8 @@ Public Class Cpt_A5_inkjet_a4
                         Dim pict As Image = a128code.CreateMetafile()
 
                         e.Graphics.DrawImage(pict, CType((dts * 10) + 120 + leftmargin, Single), CType((dte * 10) + 111 + topmargin, Single), 57, 13)
+                        pict.Dispose()
+                        a128code.MessageFont.Dispose()
 
                         cst.line(dts + 14, dte + 12.4, dts + 20, dte + 12.4, 0.1)
                         cst.line(dts + 14, dte + 12.9, dts + 20, dte + 12.9, 0.1)
@@ -514,6 +516,7 @@ Public Class Cpt_A5_inkjet_a4
 
                 Dim bcImage As Image = barcode.CreateMetafile()
                 e.Graphics.DrawImage(bcImage, CType((dts * 10) + leftmargin + 7, Single), CType((dte * 10) + topmargin, Single) - 1, 44, 12.3F)
+                bcImage.Dispose()
 
                 si_work6 = si_work7.Substring(0, 2)
                 si_work8 = si_work7.Substring(2, 2)
@@ -1007,6 +1010,8 @@ Public Class Cpt_A5_inkjet_a4
                 border2.MessageFont = New Font("Courier New", 7)
                 Dim pict4 As Image = border2.CreateMetafile()
                 e.Graphics.DrawImage(pict4, CType((dts * 10) + 49 + leftmargin, Single), CType((dte * 10) + 76 + topmargin, Single), 57, 13)
+                pict4.Dispose()
+                border2.MessageFont.Dispose()
 
             End If
             If dr("ukedt_print_kbn").ToString = "1" Then
@@ -1392,6 +1397,8 @@ Public Class Cpt_A5_inkjet_a4
                 Dim pict3 As Image = border1.CreateMetafile()
 
                 e.Graphics.DrawImage(pict3, CType((dts * 10) + 146 + leftmargin, Single), CType((dte * 10) + 56 + topmargin, Single), 56, 11.5F)
+                pict3.Dispose()
+                border1.MessageFont.Dispose()
             End If
 
             If dr("ukedt_print_kbn").ToString = "1" Then
@@ -1586,7 +1593,7 @@ Public Class Cpt_A5_inkjet_a4
             ' so the next job starts at row 0. While pages remain, printStart is cleared so the
             ' FromPage jump is not repeated on later pages of the same job.
             If pagePreViewFlg = False Then
-                If il_page > e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange = System.Drawing.Printing.PrintRange.SomePages AndAlso il_page > e.PageSettings.PrinterSettings.ToPage Then
                     e.HasMorePages = False
 
                     key = 0
