@@ -16,7 +16,7 @@ Public Class Cpt_A5_inkjet_collect
     ''' job ends.
     ''' </summary>
     Public key As Integer
-    Public il_page As Integer
+    Public il_page As Integer = 1
     Public il_totalpage As Integer
     Public ag_status As Boolean = True
     ''' <summary>
@@ -444,6 +444,8 @@ Public Class Cpt_A5_inkjet_collect
                 End If
                 Dim bar3 As Image = gc3.CreateMetafile()
                 e.Graphics.DrawImage(bar3, Me.leftmargin + (Ax * 10) + 7, Me.topmargin + (Ay * 10) - 1.5D, 44, 12.3F)
+                bar3.Dispose()
+                gc3.Dispose()
 
                 tmp2 = tmp1.Substring(0, 2)
                 tmp3 = tmp1.Substring(2, 2)
@@ -657,6 +659,9 @@ Public Class Cpt_A5_inkjet_collect
 
                 Dim bar As Image = gc.CreateMetafile()
                 e.Graphics.DrawImage(bar, Me.leftmargin + (Ax * 10) + 49, Me.topmargin + (Ay * 10) + 76, 57, 13)
+                bar.Dispose()
+                gc.MessageFont.Dispose()
+                gc.Dispose()
             End If
             If ds_row.Item("ukedt_print_kbn").ToString() = "1" Then
                 ' Years are padded with spaces to four characters before taking the last two, so
@@ -747,13 +752,14 @@ Public Class Cpt_A5_inkjet_collect
 
             End Try
             drawdata.stringLT("現金", Ax + 7.0, Ay + 4.05, 6, 4.6, 1.5)
-            drawdata.setbrushColor(New SolidBrush(Color.FromArgb(230, 66, 148)))
+            Dim wk_brush As New SolidBrush(Color.FromArgb(230, 66, 148))
+            drawdata.setbrushColor(wk_brush)
             drawdata.stringLT("コ", Ax + 0.7, Ay + 5.3 + 7.4, 10, 7, 0.3)
-            drawdata.setbrushColor(New SolidBrush(Color.FromArgb(230, 66, 148)))
+            drawdata.setbrushColor(wk_brush)
             drawdata.stringLT("レ", Ax + 0.7, Ay + 5.6 + 7.4, 10, 7, 0.3)
-            drawdata.setbrushColor(New SolidBrush(Color.FromArgb(230, 66, 148)))
+            drawdata.setbrushColor(wk_brush)
             drawdata.stringLT("ク", Ax + 0.7, Ay + 5.9 + 7.4, 10, 7, 0.3)
-            drawdata.setbrushColor(New SolidBrush(Color.FromArgb(230, 66, 148)))
+            drawdata.setbrushColor(wk_brush)
             drawdata.stringLT("ト", Ax + 0.7, Ay + 6.2 + 7.4, 10, 7, 0.3)
             ' The small cool mark is drawn only for cool_kbn "1" and "2".
             Select Case ds_row.Item("cool_kbn").ToString
@@ -925,6 +931,9 @@ Public Class Cpt_A5_inkjet_collect
 
                 Dim bar As Image = gc.CreateMetafile()
                 e.Graphics.DrawImage(bar, Me.leftmargin + (Ax * 10) + 146, Me.topmargin + (Ay * 10) + 56, 56, 11.5F)
+                bar.Dispose()
+                gc.MessageFont.Dispose()
+                gc.Dispose()
             End If
 
             If ds_row.Item("ukedt_print_kbn").ToString() = "1" Then
@@ -1068,6 +1077,7 @@ Public Class Cpt_A5_inkjet_collect
             ' Exactly one data row is drawn per PrintPage call. The loop only supplies the
             ' starting row, and Exit For ends it after that row. key now points at the row for the
             ' next page.
+            wk_brush.Dispose()
             key = key + 1
             Exit For
         Next iline
@@ -1081,13 +1091,13 @@ Public Class Cpt_A5_inkjet_collect
             il_page = il_page + 1
 
             e.HasMorePages = True
-            If pagePreViewFlg = True Then
+            If pagePreViewFlg = True And pageStartKey.Count = key Then
                 pageStartKey.Add(key)
             End If
 
             '改頁を判断するキー項目の設定
-            If pagePreViewFlg = False Then
-                ' In a real print, pages past ToPage are cut off here. The same counters are reset
+            If e.PageSettings.PrinterSettings.PrintRange = PrintRange.SomePages Then
+                ' In a ranged job, preview or not, pages past ToPage are cut off here. The same counters are reset
                 ' as at the end of data, so the component can print again.
                 If (il_page <= e.PageSettings.PrinterSettings.ToPage) Then
                     ' Clearing printStart stops the FromPage jump above from repeating on later
