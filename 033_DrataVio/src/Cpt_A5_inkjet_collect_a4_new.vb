@@ -362,6 +362,7 @@ Public Class Cpt_A5_inkjet_collect_a4_new
 
         il = 0
         jj = 1
+        Dim collectBrush As New System.Drawing.SolidBrush(Color.FromArgb(230, 66, 148))
         For il = key To ds.Tables(0).Rows.Count - 1 Step 1
             r = ds.Tables(0).Rows(il)
             ' At most il_maxyoko labels per page. Rows left over stay for the next page.
@@ -419,6 +420,8 @@ Public Class Cpt_A5_inkjet_collect_a4_new
 
                 ' Drawn at the same 44 x 12.3 mm given in BarSize.
                 e.Graphics.DrawImage(img, CType((((x * 10) + leftmargin) + 7), Single), CType(((y * 10) + topmargin), Single) - 1.5F, CType((44), Single), CType((12.3), Single))
+                img.Dispose()
+                bar.Dispose()
                 Dim st_yy, st_mm, st_dd As String
                 st_yy = siwake_cd.Substring(0, 2)
                 st_mm = siwake_cd.Substring(2, 2)
@@ -661,9 +664,13 @@ Public Class Cpt_A5_inkjet_collect_a4_new
                 bar.Value = "a" & r.Item("toiawase").ToString() & "a"
                 bar.Unit = ValueType.Unit.mm
                 bar.CheckDigit = False
-                bar.MessageFont = New Font("Courier New", 7.0F)
+                Dim msgFont As New Font("Courier New", 7.0F)
+                bar.MessageFont = msgFont
                 Dim img As Image = bar.CreateMetafile()
                 e.Graphics.DrawImage(img, CType((((x * 10) + 49) + leftmargin), Single), CType((((y * 10) + 76) + topmargin), Single), CType((57), Single), CType((13), Single))
+                img.Dispose()
+                bar.Dispose()
+                msgFont.Dispose()
 
             End If
             'day--
@@ -760,13 +767,13 @@ Public Class Cpt_A5_inkjet_collect_a4_new
 
             End Try
             list.stringLT("現金", x + 7.0, y + 4.05, 6, 4.6, 1.5)
-            list.setbrushColor(New System.Drawing.SolidBrush(Color.FromArgb(230, 66, 148)))
+            list.setbrushColor(collectBrush)
             list.stringLT("コ", x + 0.7, y + 5.3 + 7.4, 10, 7, 0.3)
-            list.setbrushColor(New System.Drawing.SolidBrush(Color.FromArgb(230, 66, 148)))
+            list.setbrushColor(collectBrush)
             list.stringLT("レ", x + 0.7, y + 5.6 + 7.4, 10, 7, 0.3)
-            list.setbrushColor(New System.Drawing.SolidBrush(Color.FromArgb(230, 66, 148)))
+            list.setbrushColor(collectBrush)
             list.stringLT("ク", x + 0.7, y + 5.9 + 7.4, 10, 7, 0.3)
-            list.setbrushColor(New System.Drawing.SolidBrush(Color.FromArgb(230, 66, 148)))
+            list.setbrushColor(collectBrush)
             list.stringLT("ト", x + 0.7, y + 6.2 + 7.4, 10, 7, 0.3)
 
 
@@ -946,10 +953,14 @@ Public Class Cpt_A5_inkjet_collect_a4_new
                 bar.Value = "b" & r.Item("toiawase").ToString() & "b"
                 bar.Unit = ValueType.Unit.mm
                 bar.CheckDigit = False
-                bar.MessageFont = New Font("Courier New", 7.0F)
+                Dim msgFont As New Font("Courier New", 7.0F)
+                bar.MessageFont = msgFont
                 bar.MessageVal = r.Item("toiawase").ToString()
                 Dim img As Image = bar.CreateMetafile()
                 e.Graphics.DrawImage(img, CType(((x * 10) + 146) + leftmargin, Single), CType(((y * 10) + 56) + topmargin, Single), CType((56), Single), CType((11.5), Single))
+                img.Dispose()
+                bar.Dispose()
+                msgFont.Dispose()
 
             End If
 
@@ -1111,6 +1122,7 @@ Public Class Cpt_A5_inkjet_collect_a4_new
 
             key = key + 1
         Next
+        collectBrush.Dispose()
 
         If key <= ds.Tables(0).Rows.Count - 1 Then
             il_page = il_page + 1
@@ -1124,7 +1136,7 @@ Public Class Cpt_A5_inkjet_collect_a4_new
                 ' While printing, stop once il_page passes ToPage. Example: FromPage 3, ToPage 4.
                 ' After page 3, il_page is 4 and printing continues. After page 4, il_page is 5,
                 ' so the job ends and the counters are reset for the next job.
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange <> System.Drawing.Printing.PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     printStart = False
                 Else
                     '最終ページ
