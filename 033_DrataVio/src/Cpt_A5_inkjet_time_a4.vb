@@ -430,6 +430,8 @@ Public Class Cpt_A5_inkjet_time_a4
                         (curx_base_work * 10) + leftmargin + 7, _
                         CSng((cury_base_work * 10) + topmargin) - 1, _
                         44, 12.3F)
+                    img.Dispose()
+                    bc.Dispose()
 
                     ' The sort code is printed in pairs, e.g. "123456" as "12-34-56".
                     Dim s1 = s_siwake.Substring(0, 2)
@@ -733,6 +735,9 @@ Public Class Cpt_A5_inkjet_time_a4
                         (curx_base_work * 10) + 49 + leftmargin, _
                         (cury_base_work * 10) + 126 + topmargin, _
                         57, 13)
+                    img.Dispose()
+                    bc.MessageFont.Dispose()
+                    bc.Dispose()
 
                 End If
                 '-- お買い上げ --
@@ -1149,6 +1154,9 @@ Public Class Cpt_A5_inkjet_time_a4
                         (curx_base_work * 10) + 146 + leftmargin, _
                         (cury_base_work * 10) + 126 + topmargin, _
                         56, 11.5F)
+                    img.Dispose()
+                    bc.MessageFont.Dispose()
+                    bc.Dispose()
 
                 End If
 
@@ -1363,11 +1371,11 @@ Public Class Cpt_A5_inkjet_time_a4
             ' During preview, record the row index where the next page begins, so pageStartKey(n -
             ' 1) is the first row of page n. Example: 5 rows at 2 labels per sheet give 0, 2, 4.
             If pagePreViewFlg = True Then pageStartKey.Add(key)
-            ' Only when really printing: carry on while the next page number is within ToPage.
+            ' Only when really printing a page range: carry on while the next page number is within ToPage.
             ' Past it, end the job and reset key, il_page and printStart exactly as after the last
             ' row, so the next job starts again from row 0 and page 1.
             If pagePreViewFlg = False Then
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange <> PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     printStart = False 'ToPage以外は強制出力できるので、Startの表示フラグを解除
                 Else
                     e.HasMorePages = False
