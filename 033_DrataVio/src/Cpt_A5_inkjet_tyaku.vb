@@ -352,11 +352,17 @@ Public Class Cpt_A5_inkjet_tyaku
                     ' Direct Graphics calls use millimetres (set by PageUnit above), so layout
                     ' coordinates are multiplied by 10 and the raw millimetre margins are added.
                     ' The frame is 210 × 148 mm and is drawn 4 mm higher than the layout origin.
-                    e.Graphics.DrawImage(My.Resources.FrameChakuReizoInkJetPrint_v2, (CSng(jx * 10 + leftmargin)), (CSng(jy * 10 + topmargin - 4)), 210, 148)
+                    Using frameImg As Image = My.Resources.FrameChakuReizoInkJetPrint_v2
+                        e.Graphics.DrawImage(frameImg, (CSng(jx * 10 + leftmargin)), (CSng(jy * 10 + topmargin - 4)), 210, 148)
+                    End Using
                 Case "2" 'クール
-                    e.Graphics.DrawImage(My.Resources.FrameChakuReitoInkJetPrint_v2, (CSng(jx * 10 + leftmargin)), (CSng(jy * 10 + topmargin - 4)), 210, 148)
+                    Using frameImg As Image = My.Resources.FrameChakuReitoInkJetPrint_v2
+                        e.Graphics.DrawImage(frameImg, (CSng(jx * 10 + leftmargin)), (CSng(jy * 10 + topmargin - 4)), 210, 148)
+                    End Using
                 Case Else
-                    e.Graphics.DrawImage(My.Resources.FrameChakuInkJetPrint_v2, (CSng(jx * 10 + leftmargin)), (CSng(jy * 10 + topmargin - 4)), 210, 148)
+                    Using frameImg As Image = My.Resources.FrameChakuInkJetPrint_v2
+                        e.Graphics.DrawImage(frameImg, (CSng(jx * 10 + leftmargin)), (CSng(jy * 10 + topmargin - 4)), 210, 148)
+                    End Using
             End Select
             '仕分番号
             Dim SiwakeNo As String
@@ -391,6 +397,8 @@ Public Class Cpt_A5_inkjet_tyaku
                 ' The metafile is drawn at the same 44 × 12.3 mm size set in BarSize, so the bars
                 ' are not rescaled.
                 e.Graphics.DrawImage(mImg, (CSng(jx * 10 + leftmargin + 7)), (CSng(jy * 10 + topmargin) - 1.5F), 44, 12.3F)
+                mImg.Dispose()
+                barcode.Dispose()
                 ' The printed text splits the six characters into pairs, so "993999" is shown as
                 ' "99-39-99".
                 Dim t1 As String = SiwakeNo.Substring(0, 2)
@@ -658,9 +666,13 @@ Public Class Cpt_A5_inkjet_tyaku
                 barcode.Value = "a" + dtr.Item("toiawase").ToString + "a"
                 barcode.Unit = Unit.Millimeter
                 barcode.CheckDigit = False
-                barcode.MessageFont = New System.Drawing.Font("Courier New", 7)
+                Dim msgFont As New System.Drawing.Font("Courier New", 7)
+                barcode.MessageFont = msgFont
                 Dim mImg As Image = barcode.CreateMetafile()
                 e.Graphics.DrawImage(mImg, (CSng(jx * 10 + 49 + leftmargin)), (CSng(jy * 10 + 78 + topmargin)), 57, 11.5F)
+                mImg.Dispose()
+                barcode.Dispose()
+                msgFont.Dispose()
             End If
             '            ukedt
             If dtr.Item("ukedt_print_kbn").ToString = "1" Then
@@ -951,9 +963,13 @@ Public Class Cpt_A5_inkjet_tyaku
                 barcode.Value = "a" + dtr.Item("toiawase").ToString + "a"
                 barcode.Unit = Unit.Millimeter
                 barcode.CheckDigit = False
-                barcode.MessageFont = New System.Drawing.Font("Courier New", 7)
+                Dim msgFont As New System.Drawing.Font("Courier New", 7)
+                barcode.MessageFont = msgFont
                 Dim mImg As Image = barcode.CreateMetafile()
                 e.Graphics.DrawImage(mImg, (CSng(jx * 10 + 146 + leftmargin)), (CSng(jy * 10 + 78 + topmargin)), 56, 11.5F)
+                mImg.Dispose()
+                barcode.Dispose()
+                msgFont.Dispose()
 
             End If
             '            ukedt
@@ -1092,7 +1108,7 @@ Public Class Cpt_A5_inkjet_tyaku
             ' For a real print, rendering stops once il_page passes PrinterSettings.ToPage. The
             ' paging state is then reset so the next PrintDocument run starts again from row 0.
             If pagePreViewFlg = False Then
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange <> System.Drawing.Printing.PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     printStart = False
                 Else
                     e.HasMorePages = False
