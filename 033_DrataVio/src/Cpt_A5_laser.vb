@@ -116,13 +116,19 @@ Public Class Cpt_A5_laser
         Dim startno As Integer
 
         ' A page range that starts after page 1 jumps straight to the row recorded for that page
-        ' during preview. printStart limits the jump to the first page of the job. pageStartKey
-        ' must hold an entry at FromPage - 1, and only a completed preview adds those entries.
+        ' during preview. printStart limits the jump to the first page of the job. Without an
+        ' entry at FromPage - 1, which only a completed preview adds, row FromPage - 1 is used,
+        ' page starts are not recorded and the job stops after ToPage.
         ' Example: FromPage 3 gives pageStartKey(2) = 2, the third row, because every page holds
         ' one row.
         If e.PageSettings.PrinterSettings.PrintRange = System.Drawing.Printing.PrintRange.SomePages And e.PageSettings.PrinterSettings.FromPage > 1 And printStart Then
             startno = e.PageSettings.PrinterSettings.FromPage
-            key = pageStartKey(startno - 1)
+            If startno <= pageStartKey.Count Then
+                key = pageStartKey(startno - 1)
+            Else
+                key = startno - 1
+                pagePreViewFlg = False
+            End If
             il_page = e.PageSettings.PrinterSettings.FromPage
         End If
 
@@ -174,9 +180,15 @@ Public Class Cpt_A5_laser
 
         ' The full sheet frame, then the lower left copy frame 95 mm further down, then its logo.
         ' These are drawn before the row data, so the text lands on top of them.
-        e.Graphics.DrawImage(My.Resources.FrameHatsuLaserPrint, w_hosei * 10 + leftmargin, (h_hosei * 10 + topmargin) - 4, 210, 148)
-        e.Graphics.DrawImage(My.Resources.FrameIrainushiHikaeLaser, w_hosei * 10 + leftmargin + 10, h_hosei * 10 + topmargin - 4 + 95, 99.5F, 48)
-        e.Graphics.DrawImage(My.Resources.FreeAreaHatsubaraiLogo, w_hosei * 10 + leftmargin + 10 + 31.5F, h_hosei * 10 + topmargin - 4 + 95, 9, 4)
+        Using frameImg As Image = My.Resources.FrameHatsuLaserPrint
+            e.Graphics.DrawImage(frameImg, w_hosei * 10 + leftmargin, (h_hosei * 10 + topmargin) - 4, 210, 148)
+        End Using
+        Using hikaeImg As Image = My.Resources.FrameIrainushiHikaeLaser
+            e.Graphics.DrawImage(hikaeImg, w_hosei * 10 + leftmargin + 10, h_hosei * 10 + topmargin - 4 + 95, 99.5F, 48)
+        End Using
+        Using logoImg As Image = My.Resources.FreeAreaHatsubaraiLogo
+            e.Graphics.DrawImage(logoImg, w_hosei * 10 + leftmargin + 10 + 31.5F, h_hosei * 10 + topmargin - 4 + 95, 9, 4)
+        End Using
 
         Dim j As Integer = 0
         Dim i As Integer = 1
@@ -242,10 +254,14 @@ Public Class Cpt_A5_laser
                         barcode.Value = "a" & MDr("toiawase").ToString & "a"
                         barcode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                         barcode.CheckDigit = False
-                        barcode.MessageFont = New Font("Courier New", 7)
+                        Dim msgFont As New Font("Courier New", 7)
+                        barcode.MessageFont = msgFont
                         Dim img As Image = barcode.CreateMetafile
                         '元の画像
                         e.Graphics.DrawImage(img, w_hosei * 10 + 120 + leftmargin, h_hosei * 10 + 111 + topmargin, 57, 13)
+                        img.Dispose()
+                        barcode.Dispose()
+                        msgFont.Dispose()
 
                         ' Three horizontal rules at 12.4, 12.9 and 13.9 and five vertical rules
                         ' from 14 to 20 form a four-column grid on the slip.
@@ -332,6 +348,8 @@ Public Class Cpt_A5_laser
                 Dim img As Image = barcode.CreateMetafile
                 '元の画像
                 e.Graphics.DrawImage(img, w_hosei * 10 + leftmargin + 9.0F, h_hosei * 10 + topmargin - 0.8F, 44, 12.3F)
+                img.Dispose()
+                barcode.Dispose()
 
                 v1 = v.Substring(0, 2)
                 v2 = v.Substring(2, 2)
@@ -724,9 +742,13 @@ Public Class Cpt_A5_laser
                 barcode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 barcode.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(53.0F, 17.3F)
                 barcode.CheckDigit = False
-                barcode.MessageFont = New Font("Courier New", 7)
+                Dim msgFont As New Font("Courier New", 7)
+                barcode.MessageFont = msgFont
                 Dim img As Image = barcode.CreateMetafile
                 e.Graphics.DrawImage(img, w_hosei * 10 + 54 + leftmargin, h_hosei * 10 + 73 + topmargin, 53, 17.3F)
+                img.Dispose()
+                barcode.Dispose()
+                msgFont.Dispose()
             End If
 
             If MDr("ukedt_print_kbn").ToString = "1" Then
@@ -1101,9 +1123,13 @@ Public Class Cpt_A5_laser
                 barcode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 barcode.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(53.0F, 17.3F)
                 barcode.CheckDigit = False
-                barcode.MessageFont = New Font("Courier New", 7)
+                Dim msgFont As New Font("Courier New", 7)
+                barcode.MessageFont = msgFont
                 Dim img As Image = barcode.CreateMetafile
                 e.Graphics.DrawImage(img, w_hosei * 10 + 151 + leftmargin, h_hosei * 10 + 73 + topmargin, 53, 17.3F)
+                img.Dispose()
+                barcode.Dispose()
+                msgFont.Dispose()
             End If
 
             If MDr("ukedt_print_kbn").ToString = "1" Then
@@ -1288,7 +1314,7 @@ Public Class Cpt_A5_laser
                 ' may be left over, and key, il_page and printStart are reset as if the job had
                 ' finished. Example: FromPage 2, ToPage 3 starts at row 1, prints pages 2 and 3,
                 ' then stops.
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange <> System.Drawing.Printing.PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     printStart = False
                 Else
                     e.HasMorePages = False
@@ -1299,8 +1325,8 @@ Public Class Cpt_A5_laser
                 End If
             End If
         Else
-            ' key returns to 0 only here and in the ToPage branch. A job abandoned part way leaves
-            ' key where it stopped.
+            ' Within printing, key returns to 0 only here and in the ToPage branch. A job abandoned
+            ' part way leaves key where it stopped until ue_query runs again.
             e.HasMorePages = False
             key = 0
             il_totalpage = il_page
@@ -1332,6 +1358,7 @@ Public Class Cpt_A5_laser
 
         ' Rows from an earlier call are removed before the new query fills ds.
         ds.Clear()
+        key = 0
 
         ' Three sample rows, each taken from the company's m_company record so that the company
         ' fields are real. If no record matches gs_company, the result has no rows. Row 1 covers
