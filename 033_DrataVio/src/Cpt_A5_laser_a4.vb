@@ -821,10 +821,14 @@ Public Class Cpt_A5_laser_a4
                 bc_toiawase.Unit = CType(1, GrapeCity.Win.BarCode.ValueType.Unit)
                 bc_toiawase.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(53, 17.3F)
                 bc_toiawase.CheckDigit = False
-                bc_toiawase.MessageFont = New Font("Courier New", 7)
+                Dim fnt_toiawase As New Font("Courier New", 7)
+                bc_toiawase.MessageFont = fnt_toiawase
                 Dim img_toiawase As Image = bc_toiawase.CreateMetafile()
                 ' Drawn into the same 53 × 17.3 mm size that its BarSize sets.
                 e.Graphics.DrawImage(img_toiawase, cols * 10 + 54 + leftmargin, rows * 10 + 73 + topmargin, 53, 17.3F)
+                img_toiawase.Dispose()
+                bc_toiawase.Dispose()
+                fnt_toiawase.Dispose()
             End If
 
             '受付日
@@ -1302,13 +1306,13 @@ Public Class Cpt_A5_laser_a4
             If Not pagePreViewFlg Then
                 ' Outside preview the run stops once the next page number passes ToPage. key,
                 ' il_page and printStart are reset so the next run starts again from row 0.
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange <> System.Drawing.Printing.PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     ' Keeps the later pages of a ranged print from repeating the FromPage jump.
                     printStart = False
                 Else
                     e.HasMorePages = False
                     key = 0
-                    il_totalpage = il_page
+                    il_totalpage = il_page - 1
                     il_page = 1
                     printStart = True
                 End If
