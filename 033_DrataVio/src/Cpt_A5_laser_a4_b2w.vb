@@ -271,11 +271,13 @@ Public Class Cpt_A5_laser_a4_b2w
 
                     Next
                 End If
-                ' Any exception while reading is dropped by the outer Catch. Entries added before
-                ' it stay in fixprintdata.
+                ' Any exception while reading is reported by the outer Catch, which also removes
+                ' the entries added before it.
                 xmljuryoinfo.Dispose()
             End If
         Catch ex As Exception
+            fixprintdata.Clear()
+            MsgBox("fixb2print.xml" & vbNewLine & ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -461,6 +463,9 @@ Public Class Cpt_A5_laser_a4_b2w
                             ' No BarSize is set for this barcode, so the library's default size is
                             ' scaled into a 57 × 13 mm box.
                             e.Graphics.DrawImage(img, xdev * 10 + leftmargin + 120, ydev * 10 + topmargin + 111, 5.7F * 10, 1.3F * 10)
+                            img.Dispose()
+                            barCode.Dispose()
+                            font.Dispose()
 
                             cld.line(xdev + 14, ydev + 12.4, xdev + 14 + 6, ydev + 12.4, 0.1)
                             cld.line(xdev + 14, ydev + 12.4 + 0.5, xdev + 14 + 6, ydev + 12.4 + 0.5, 0.1)
@@ -989,6 +994,9 @@ Public Class Cpt_A5_laser_a4_b2w
                     ' The barcode goes 54 mm right and 73 mm down from the label origin, drawn at
                     ' the same 53 × 17.3 mm set in BarSize.
                     e.Graphics.DrawImage(img, xdev * 10 + leftmargin + 54, ydev * 10 + topmargin + 73, 53, 17.3F)
+                    img.Dispose()
+                    barCode.Dispose()
+                    font.Dispose()
 
                 End If
 
@@ -1318,6 +1326,9 @@ Public Class Cpt_A5_laser_a4_b2w
                     ' This is the same tracking barcode as in the left block, placed 151 mm right
                     ' instead of 54 mm.
                     e.Graphics.DrawImage(img, xdev * 10 + leftmargin + 151, ydev * 10 + topmargin + 73, 53, 17.3F)
+                    img.Dispose()
+                    barCode.Dispose()
+                    font.Dispose()
                 End If
 
                 '受付日
@@ -1501,7 +1512,7 @@ Public Class Cpt_A5_laser_a4_b2w
             If pagePreViewFlg = False Then
                 ' Outside preview, the job goes on only while the next page number is within
                 ' ToPage. ToPage therefore caps every non-preview run, whatever PrintRange says.
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange <> System.Drawing.Printing.PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     printStart = False
                 Else
                     ' The range end has been passed, so the state goes back to row 0 and page 1.
