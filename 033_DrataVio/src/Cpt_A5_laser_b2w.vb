@@ -242,18 +242,18 @@ Public Class Cpt_A5_laser_b2w
         '=========================================================================
         '帳票の処理
         '=========================================================================
-        e.Graphics.DrawImage(My.Resources.FrameHatsuLaserPrint_v3, Convert.ToSingle((after_sx * 10) + leftmargin), Convert.ToSingle(after_sy * 10 + topmargin - 4), 210, 148)
+        DrawAndDispose(e.Graphics, My.Resources.FrameHatsuLaserPrint_v3, Convert.ToSingle((after_sx * 10) + leftmargin), Convert.ToSingle(after_sy * 10 + topmargin - 4), 210, 148)
 
 
-        e.Graphics.DrawImage(My.Resources.FrameIrainushiHikaeLaser, Convert.ToSingle((after_sx * 10) + leftmargin + 12), Convert.ToSingle((after_sy * 10) + topmargin - 4 + 95), 98.5F, 48)
-        e.Graphics.DrawImage(My.Resources.FreeAreaHatsubaraiLogo, Convert.ToSingle((after_sx * 10) + leftmargin + 10) + 31.5F, Convert.ToSingle((after_sy * 10) + topmargin - 4 + 95), 9, 4)
+        DrawAndDispose(e.Graphics, My.Resources.FrameIrainushiHikaeLaser, Convert.ToSingle((after_sx * 10) + leftmargin + 12), Convert.ToSingle((after_sy * 10) + topmargin - 4 + 95), 98.5F, 48)
+        DrawAndDispose(e.Graphics, My.Resources.FreeAreaHatsubaraiLogo, Convert.ToSingle((after_sx * 10) + leftmargin + 10) + 31.5F, Convert.ToSingle((after_sy * 10) + topmargin - 4 + 95), 9, 4)
 
         '■行
         For rec_idx As Integer = key To ds.Tables(0).Rows.Count - 1
             Dim r_data As DataRow = ds.Tables(0).Rows(rec_idx)
 
             If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Then
-                e.Graphics.DrawImage(My.Resources.FrameShukkaMotoInfoRightLaser, Convert.ToSingle(after_sx * 10 + leftmargin) + 112.5F, Convert.ToSingle(after_sy * 10 + topmargin - 4 + 95), 90, 48)
+                DrawAndDispose(e.Graphics, My.Resources.FrameShukkaMotoInfoRightLaser, Convert.ToSingle(after_sx * 10 + leftmargin) + 112.5F, Convert.ToSingle(after_sy * 10 + topmargin - 4 + 95), 90, 48)
                 If BlankCheckValue(r_data("company_name"), TypeS).ToString <> "" Then
                     list.stringLT(BlankCheckValue(r_data("company_name"), TypeS).ToString, after_sx + 13.2, after_sy + 10, 12, 4, 0.7)
                 Else
@@ -286,6 +286,9 @@ Public Class Cpt_A5_laser_b2w
                         brc.MessageFont = New Font("Courier New", 7)
                         Dim rImage As Image = brc.CreateMetafile
                         e.Graphics.DrawImage(rImage, Convert.ToSingle(after_sx * 10 + 120 + leftmargin), Convert.ToSingle(after_sy * 10 + 111 + topmargin), 57, 13)
+                        rImage.Dispose()
+                        brc.MessageFont.Dispose()
+                        brc.Dispose()
 
                         list.line(after_sx + 14, after_sy + 12.4, after_sx + 20, after_sy + 12.4, 0.1)
                         list.line(after_sx + 14, after_sy + 12.9, after_sx + 20, after_sy + 12.9, 0.1)
@@ -327,9 +330,9 @@ Public Class Cpt_A5_laser_b2w
 
                     End If
                 Else
-                    e.Graphics.DrawImage(My.Resources.FreeAreaHatsubaraiLogo, Convert.ToSingle((after_sx * 10) + leftmargin + 10) + 131, Convert.ToSingle((after_sy * 10) + topmargin - 4 + 95), 9, 4)
+                    DrawAndDispose(e.Graphics, My.Resources.FreeAreaHatsubaraiLogo, Convert.ToSingle((after_sx * 10) + leftmargin + 10) + 131, Convert.ToSingle((after_sy * 10) + topmargin - 4 + 95), 9, 4)
 
-                    e.Graphics.DrawImage(My.Resources.FrameTodokesakiHikaeLaser, Convert.ToSingle((after_sx * 10) + leftmargin) + 112.5F, Convert.ToSingle((after_sy * 10) + topmargin - 4 + 95), 90, 48)
+                    DrawAndDispose(e.Graphics, My.Resources.FrameTodokesakiHikaeLaser, Convert.ToSingle((after_sx * 10) + leftmargin) + 112.5F, Convert.ToSingle((after_sy * 10) + topmargin - 4 + 95), 90, 48)
                 End If
             End If
 
@@ -355,6 +358,8 @@ Public Class Cpt_A5_laser_b2w
                 End If
                 Dim rImage As Image = brc.CreateMetafile
                 e.Graphics.DrawImage(rImage, Convert.ToSingle(after_sx * 10 + leftmargin) + 9, Convert.ToSingle(after_sy * 10 + topmargin) - 0.8F, 44, 12.3F)
+                rImage.Dispose()
+                brc.Dispose()
 
                 Dim b_kan As String
                 Dim b_mon As String
@@ -807,6 +812,9 @@ Public Class Cpt_A5_laser_b2w
                 brc.MessageFont = New Font("Courier New", 7)
                 Dim rImage As Image = brc.CreateMetafile
                 e.Graphics.DrawImage(rImage, Convert.ToSingle(after_sx * 10 + 54 + leftmargin), Convert.ToSingle(after_sy * 10 + 73 + topmargin), 53, 17.3F)
+                rImage.Dispose()
+                brc.MessageFont.Dispose()
+                brc.Dispose()
             End If
 
             '■受付日付
@@ -927,7 +935,7 @@ Public Class Cpt_A5_laser_b2w
                     list.stringCC("冷凍", after_sx + 9.15, after_sy + 0.2, 2, 0.9, 22)
             End Select
             If Convert.ToDecimal(r_data("maisu")) > 1 Then
-                e.Graphics.DrawImage(My.Resources.KoguchiwakuHaitatsuLaser, Convert.ToSingle(after_sx * 10 + leftmargin + 10) + 81.5F, Convert.ToSingle(after_sy * 10 + topmargin + 42), 18.1F, 7.5F)
+                DrawAndDispose(e.Graphics, My.Resources.KoguchiwakuHaitatsuLaser, Convert.ToSingle(after_sx * 10 + leftmargin + 10) + 81.5F, Convert.ToSingle(after_sy * 10 + topmargin + 42), 18.1F, 7.5F)
             End If
 
             '小口枠数（大枠数）
@@ -1111,7 +1119,7 @@ Public Class Cpt_A5_laser_b2w
             End If
 
             If Convert.ToDecimal(r_data("maisu")) > 1 Then
-                e.Graphics.DrawImage(My.Resources.KoguchiwakuChofuLaser, Convert.ToSingle((after_sx + c_pt) * 10 + leftmargin) + 178, Convert.ToSingle((after_sy + c_sagyo) * 10 + topmargin + 57), 22, 15)
+                DrawAndDispose(e.Graphics, My.Resources.KoguchiwakuChofuLaser, Convert.ToSingle((after_sx + c_pt) * 10 + leftmargin) + 178, Convert.ToSingle((after_sy + c_sagyo) * 10 + topmargin + 57), 22, 15)
             End If
 
             '■適用ｺｰﾄﾞ
@@ -1143,6 +1151,9 @@ Public Class Cpt_A5_laser_b2w
                 brc.MessageFont = New Font("Courier New", 7)
                 Dim rImage As Image = brc.CreateMetafile
                 e.Graphics.DrawImage(rImage, Convert.ToSingle(after_sx * 10 + 151 + leftmargin), Convert.ToSingle(after_sy * 10 + 73 + topmargin), 53, 17.3F)
+                rImage.Dispose()
+                brc.MessageFont.Dispose()
+                brc.Dispose()
 
             End If
 
@@ -1321,7 +1332,7 @@ Public Class Cpt_A5_laser_b2w
                 pageStartKey.Add(key)
             End If
             If pagePreViewFlg = False Then
-                If il_page > e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange = System.Drawing.Printing.PrintRange.SomePages AndAlso il_page > e.PageSettings.PrinterSettings.ToPage Then
                     e.HasMorePages = False
                     key = 0
                     il_totalpage = il_page
@@ -1334,5 +1345,12 @@ Public Class Cpt_A5_laser_b2w
         End If
     End Sub
 
+    Private Sub DrawAndDispose(ByVal g As Graphics, ByVal img As Image, ByVal x As Single, ByVal y As Single, ByVal w As Single, ByVal h As Single)
+        Try
+            g.DrawImage(img, x, y, w, h)
+        Finally
+            img.Dispose()
+        End Try
+    End Sub
 
 End Class
