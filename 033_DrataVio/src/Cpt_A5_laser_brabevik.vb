@@ -457,6 +457,8 @@ Public Class Cpt_A5_laser_brabevik
                 ' The barcode is drawn 12 mm right of the label origin and 0.8 mm above it, scaled
                 ' to 30 × 12.3 mm to match BarSize.
                 e.Graphics.DrawImage(barimage, CType(((addX * CType(10.0, Decimal)) + leftmargin + 12), Single), CType(((addY * CType(10.0, Decimal)) + topmargin), Single) - 0.8F, 30, 12.3F)
+                barimage.Dispose()
+                barcode.Dispose()
 
                 togString1 = togString.Substring(0, 2)
                 togString2 = togString.Substring(2, 2)
@@ -863,6 +865,9 @@ destiny1_List0:
                 ' The tracking barcode is drawn 54 mm right and 78 mm down from the label origin,
                 ' scaled to 53 × 13 mm.
                 e.Graphics.DrawImage(barimage, CType(((addX * CType(10.0, Decimal)) + 54 + leftmargin), Single), CType(((addY * CType(10.0, Decimal)) + 78 + topmargin), Single), 53, 13)
+                barimage.Dispose()
+                barcode.MessageFont.Dispose()
+                barcode.Dispose()
 
                 '###add 20181122 ↑
             End If
@@ -1228,6 +1233,9 @@ title5:
                 ' The right-hand tracking barcode is drawn 151 mm right and 75 mm down, scaled to
                 ' 53 × 14 mm, which is 1 mm taller than the left one.
                 e.Graphics.DrawImage(barimage, CType(((addX * CType(10.0, Decimal)) + 151 + leftmargin), Single), CType(((addY * CType(10.0, Decimal)) + 75 + topmargin), Single), 53, 14)
+                barimage.Dispose()
+                barcode.MessageFont.Dispose()
+                barcode.Dispose()
                 '###def 20181122 ↑
 
             End If
@@ -1417,10 +1425,10 @@ title8:
                 pageStartKey.Add(key)
             End If
 
-            ' In a real print, a page number past ToPage ends the job early. The paging state is
+            ' In a real print of a page range, a page number past ToPage ends the job early. The paging state is
             ' reset so the next job starts at row 0 and applies FromPage again.
             If pagePreViewFlg = False Then
-                If il_page > e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange = PrintRange.SomePages AndAlso il_page > e.PageSettings.PrinterSettings.ToPage Then
                     e.HasMorePages = False
                     key = 0
                     il_totalpage = il_page
