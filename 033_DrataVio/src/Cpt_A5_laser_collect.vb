@@ -459,6 +459,7 @@ Public Class Cpt_A5_laser_collect
                 ' Drawn 9 mm right of the left margin and 0.8 mm above the top margin, 44 x 12.3
                 ' mm.
                 e.Graphics.DrawImage(cd_Image, CType((wk_startx * 10) + leftmargin, Single) + 9, CType((wk_starty * 10) + topmargin, Single) - 0.8F, 44, 12.3F)
+                cd_Image.Dispose()
 
                 '仕訳番号 
                 Dim rno1 As String
@@ -735,6 +736,8 @@ Public Class Cpt_A5_laser_collect
 
                 ' Placed 57 mm right and 78 mm down from the margins, 53 x 13 mm.
                 e.Graphics.DrawImage(nw_image, CType((wk_startx * 10) + 57 + leftmargin, Single), CType((wk_starty * 10) + 78 + topmargin, Single), 53, 13)
+                nw_image.Dispose()
+                bcd3of9.MessageFont.Dispose()
             End If
 
             '受付日印刷/front
@@ -1060,6 +1063,8 @@ Public Class Cpt_A5_laser_collect
 
                 ' Placed 151 mm right and 75 mm down from the margins, 53 x 14 mm.
                 e.Graphics.DrawImage(nw_image, CType((wk_startx * 10) + 151 + leftmargin, Single), CType((wk_starty * 10) + 75 + topmargin, Single), 53, 14)
+                nw_image.Dispose()
+                bcd3of9.MessageFont.Dispose()
             End If
 
             'back
@@ -1236,7 +1241,7 @@ Public Class Cpt_A5_laser_collect
             ' In a real print, the run stops once il_page passes ToPage, with the same reset as at
             ' the end of data.
             If pagePreViewFlg = False Then
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange <> System.Drawing.Printing.PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     ' Later pages of this run must not repeat the FromPage jump.
                     printStart = False
                 Else
