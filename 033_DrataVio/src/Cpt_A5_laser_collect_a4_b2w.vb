@@ -365,6 +365,8 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                     End If
                     Dim m As Image = barcode.CreateMetafile()
                     e.Graphics.DrawImage(m, Convert.ToSingle(m_art_x * 10 + leftmargin) + 9, Convert.ToSingle(m_art_y * 10 + topmargin) - 0.8F, 44, 12.3F)
+                    m.Dispose()
+                    barcode.Dispose()
 
                     ' The six characters are shown as three pairs, for example "123456" as
                     ' "12-34-56".
@@ -592,8 +594,8 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                     li.stringLT(Toiawase.Substring(0, 4) & "-" & Toiawase.Substring(4, 4) & "-" & Toiawase.Substring(8, 4), m_art_x + 8.45, m_art_y + 1.25 + 7.9, 10, 23 / 10, 5 / 10)
                     li.stringLT(Toiawase.Substring(0, 4) & "-" & Toiawase.Substring(4, 4) & "-" & Toiawase.Substring(8, 4), m_art_x + 8.9 + 6, m_art_y + 1.3 + 7.9, 10, 23 / 10, 5 / 10)
                     Dim bcode1 As New GcBarCode
-                    bcode1.Type = ValueType.BarType.Code128B
-                    ' The first copy of the Code128B barcode wraps the number in "a"; the second
+                    bcode1.Type = ValueType.BarType.NW7
+                    ' The first copy of the Codabar barcode wraps the number in "a"; the second
                     ' copy wraps it in "b".
                     bcode1.Value = "a" & CStr(r("toiawase").ToString & "a")
                     bcode1.Unit = ValueType.Unit.mm
@@ -601,6 +603,9 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                     bcode1.MessageFont = New Font("Courier New", 7)
                     Dim bm1 As Image = bcode1.CreateMetafile()
                     e.Graphics.DrawImage(bm1, Convert.ToSingle(m_art_x * 10 + 57 + leftmargin), Convert.ToSingle(m_art_y * 10 + 78 + topmargin), 53, 13)
+                    bm1.Dispose()
+                    bcode1.MessageFont.Dispose()
+                    bcode1.Dispose()
                 End If
 
 
@@ -904,7 +909,7 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                 If Not Toiawase = "" Then
                     li.stringLC(Toiawase.Substring(0, 4) & "-" & Toiawase.Substring(4, 4) & "-" & Toiawase.Substring(8, 4), m_art_x + 17.6, m_art_y + 0.2, 10, 23 / 10, 5 / 10)
                     Dim bcode1 As New GcBarCode
-                    bcode1.Type = ValueType.BarType.Code128B
+                    bcode1.Type = ValueType.BarType.NW7
                     bcode1.Value = "b" & CStr(r("toiawase").ToString & "b")
                     bcode1.Unit = ValueType.Unit.mm
                     bcode1.CheckDigit = False
@@ -912,6 +917,9 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                     bcode1.MessageVal = r("toiawase").ToString
                     Dim bm1 As Image = bcode1.CreateMetafile()
                     e.Graphics.DrawImage(bm1, Convert.ToSingle(m_art_x * 10 + 151 + leftmargin), Convert.ToSingle(m_art_y * 10 + 75 + topmargin), 53, 14)
+                    bm1.Dispose()
+                    bcode1.MessageFont.Dispose()
+                    bcode1.Dispose()
 
                 End If
 
@@ -1102,7 +1110,7 @@ Public Class Cpt_A5_laser_collect_a4_b2w
             ' In a real print run, printing stops once il_page passes ToPage. key, il_page and
             ' printStart are then reset so the next job starts from row 0.
             If Not pagePreViewFlg Then
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange <> System.Drawing.Printing.PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     ' Clearing printStart keeps later pages of the same job from jumping back to
                     ' pageStartKey(FromPage - 1).
                     printStart = False
