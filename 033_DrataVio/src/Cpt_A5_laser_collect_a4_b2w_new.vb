@@ -400,7 +400,9 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
             ' The pre-printed frame is drawn first so all text and barcodes lie on top. It is 210
             ' × 148 mm and sits 4 mm above the label origin: 1 mm from the top for the first label
             ' and 149 mm for the second, plus topmargin.
-            e.Graphics.DrawImage(My.Resources.FrameCollectLaserPrint_v3_new, wk_x * 10 + leftmargin, (wk_y * 10) + topmargin - 4, 210, 148)
+            Using frameImage As Image = My.Resources.FrameCollectLaserPrint_v3_new
+                e.Graphics.DrawImage(frameImage, wk_x * 10 + leftmargin, (wk_y * 10) + topmargin - 4, 210, 148)
+            End Using
 
             '-----------------------------------------------------------------
             '枠外側に印字 
@@ -430,6 +432,8 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
                 End If
                 Dim metafile As Image = gcBarcode.CreateMetafile()
                 e.Graphics.DrawImage(metafile, wk_x * 10 + leftmargin + 9.0F, ((wk_y * 10) + topmargin) - 0.8F, 44.0F, 12.3F)
+                metafile.Dispose()
+                gcBarcode.Dispose()
                 str_den_1 = str_denno.Substring(0, 2)
                 str_den_2 = str_denno.Substring(2, 2)
                 str_den_3 = str_denno.Substring(4, 2)
@@ -1113,10 +1117,10 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
                 pageStartKey.Add(key)
             End If
             If pagePreViewFlg = False Then
-                ' When printing rather than previewing, the job stops once the next page number
-                ' passes ToPage. For example, with ToPage 3, il_page becomes 4 after page 3 and
-                ' everything is reset for the next run.
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                ' When printing rather than previewing with a page range chosen, the job stops
+                ' once the next page number passes ToPage. For example, with ToPage 3, il_page
+                ' becomes 4 after page 3 and everything is reset for the next run.
+                If e.PageSettings.PrinterSettings.PrintRange <> System.Drawing.Printing.PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     printStart = False
                 Else
                     e.HasMorePages = False
