@@ -18,7 +18,7 @@ Public Class Cpt_A5_laser_collect_b2w
     ''' to 0 when a run ends.
     ''' </summary>
     Public key As Integer
-    Public il_page As Integer
+    Public il_page As Integer = 1
     Public il_totalpage As Integer
     Public ag_status As Boolean = True
     ''' <summary>
@@ -408,6 +408,8 @@ Public Class Cpt_A5_laser_collect_b2w
                 End If
                 Dim img1 As Image = bar1.CreateMetafile()
                 e.Graphics.DrawImage(img1, CSng(topx * 10 + leftmargin) + 9.0F, CSng(topy * 10 + topmargin) - 0.8F, 44.0F, 12.3F)
+                img1.Dispose()
+                bar1.Dispose()
                 Dim siwake1 As String = siwake_cd.Substring(0, 2)
                 Dim siwake2 As String = siwake_cd.Substring(2, 2)
                 Dim siwake3 As String = siwake_cd.Substring(4, 2)
@@ -610,6 +612,9 @@ Public Class Cpt_A5_laser_collect_b2w
                 bar2.MessageFont = New Font("Courier New", 7)
                 Dim img2 As Image = bar2.CreateMetafile()
                 e.Graphics.DrawImage(img2, CSng(topx * 10 + 57 + leftmargin), CSng(topy * 10 + 78 + topmargin), 53.0F, 13.0F)
+                img2.Dispose()
+                bar2.MessageFont.Dispose()
+                bar2.Dispose()
             End If
 
             If dr("ukedt_print_kbn").ToString = "1" Then
@@ -857,6 +862,9 @@ Public Class Cpt_A5_laser_collect_b2w
                 bar3.MessageVal = dr("toiawase").ToString
                 Dim img3 As Image = bar3.CreateMetafile()
                 e.Graphics.DrawImage(img3, CSng(topx * 10 + 151 + leftmargin), CSng(topy * 10 + 75 + topmargin), 53.0F, 14.0F)
+                img3.Dispose()
+                bar3.MessageFont.Dispose()
+                bar3.Dispose()
             End If
 
             If dr("ukedt_print_kbn").ToString = "1" Then
@@ -1002,7 +1010,7 @@ Public Class Cpt_A5_laser_collect_b2w
                 pageStartKey.Add(key)
             End If
             If Not pagePreViewFlg Then
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange <> System.Drawing.Printing.PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     printStart = False
                 Else
                     e.HasMorePages = False
