@@ -466,6 +466,8 @@ Public Class Cpt_A5_laser_collect_b2w_new
                 ' stretched. Its position is leftmargin + 9 mm across and topmargin + 4.2 mm down
                 ' (5 - 0.8).
                 e.Graphics.DrawImage(ii, CType((listxy * 10) + leftmargin, Single) + 9.0!, CType((listyx * 10) + topmargin, Single) - 0.8!, 44, 12.3!)
+                ii.Dispose()
+                barcode.Dispose()
 
                 Dim str1 As String = wakecd.Substring(0, 2)
                 Dim str2 As String = wakecd.Substring(2, 2)
@@ -719,6 +721,8 @@ Public Class Cpt_A5_laser_collect_b2w_new
                 ' Drawn at leftmargin + 57 mm across and topmargin + 78 mm down (5 mm from listyx
                 ' plus 73).
                 e.Graphics.DrawImage(ii, CType((listxy * 10) + 57 + leftmargin, Single), CType((listyx * 10) + 73 + topmargin, Single), 53, 17.3!)
+                ii.Dispose()
+                barcode.Dispose()
             End If
 
             '集荷日
@@ -1025,6 +1029,8 @@ Public Class Cpt_A5_laser_collect_b2w_new
                 ' Drawn at leftmargin + 151 mm across, on the same row and at the same size as the
                 ' left barcode.
                 e.Graphics.DrawImage(ii, CType((listxy * 10) + 151 + leftmargin, Single), CType((listyx * 10) + 73 + topmargin, Single), 53, 17.3!)
+                ii.Dispose()
+                barcode.Dispose()
             End If
 
 
@@ -1187,10 +1193,11 @@ Public Class Cpt_A5_laser_collect_b2w_new
                 pageStartKey.Add(key)
             End If
             If pagePreViewFlg = False Then
-                ' il_page already holds the next page number here. Outside preview, pages continue
-                ' only while that number is within ToPage. Past it, the job stops and the counters
-                ' are reset as they are at the end of the data.
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                ' il_page already holds the next page number here. Outside preview, with a page
+                ' range chosen, pages continue only while that number is within ToPage. Past it,
+                ' the job stops and the counters are reset as they are at the end of the data.
+                If e.PageSettings.PrinterSettings.PrintRange <> Drawing.Printing.PrintRange.SomePages OrElse _
+                   il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     ' Clearing printStart keeps the page-range jump above from running again on
                     ' the later pages of the same job.
                     printStart = False
