@@ -505,6 +505,8 @@ Public Class Cpt_A5_laser_collect_brabevik
                 Dim ima As System.Drawing.Image
                 ima = bc.CreateMetafile()
                 e.Graphics.DrawImage(ima, Convert.ToSingle((wx * 10) + leftmargin + 12), Convert.ToSingle((wy * 10) + topmargin) - 0.8F, 30, 12.3F)
+                ima.Dispose()
+                bc.Dispose()
 
                 'SSSS-SS-CC
                 Dim c1 As String
@@ -848,6 +850,9 @@ Public Class Cpt_A5_laser_collect_brabevik
                 ima = bc.CreateMetafile()
 
                 e.Graphics.DrawImage(ima, Convert.ToSingle((wx * 10) + 57 + leftmargin), Convert.ToSingle((wy * 10) + 78 + topmargin), 53, 13)
+                ima.Dispose()
+                bc.MessageFont.Dispose()
+                bc.Dispose()
 
             End If
 
@@ -1203,6 +1208,9 @@ Public Class Cpt_A5_laser_collect_brabevik
                 ima = bc.CreateMetafile()
 
                 e.Graphics.DrawImage(ima, Convert.ToSingle((wx * 10) + 151 + leftmargin), Convert.ToSingle((wy * 10) + 75 + topmargin), 53, 14)
+                ima.Dispose()
+                bc.MessageFont.Dispose()
+                bc.Dispose()
 
             End If
 
@@ -1374,7 +1382,7 @@ Public Class Cpt_A5_laser_collect_brabevik
             If pagePreViewFlg = False Then
                 ' Outside preview the job stops once the page counter passes ToPage. key, il_page
                 ' and printStart are reset, so the next job starts again from row 0.
-                If il_page > e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange = System.Drawing.Printing.PrintRange.SomePages AndAlso il_page > e.PageSettings.PrinterSettings.ToPage Then
                     e.HasMorePages = False
                     key = 0
                     il_totalpage = il_page
