@@ -399,6 +399,7 @@ Public Class Cpt_A5_laser_collect_new
                 Dim image22 As Image = barcode22.CreateMetafile
 
                 e.Graphics.DrawImage(image22, CSng(x_left * 10 + leftmargin) + 9, CSng(y_ue * 10 + topmargin) - 0.8F, 44, 12.3F)
+                image22.Dispose()
 
                 Dim str1 As String
                 Dim str2 As String
@@ -674,6 +675,8 @@ Public Class Cpt_A5_laser_collect_new
                 Dim image11 As Image = barcode11.CreateMetafile
 
                 e.Graphics.DrawImage(image11, CSng(x_left * 10 + 57 + leftmargin), CSng(y_ue * 10 + 73 + topmargin), 53, 17.3F)
+                image11.Dispose()
+                barcode11.MessageFont.Dispose()
 
             End If
 
@@ -1009,6 +1012,8 @@ Public Class Cpt_A5_laser_collect_new
                 Dim image11 As Image = barcode11.CreateMetafile
 
                 e.Graphics.DrawImage(image11, CSng(x_left * 10 + 151 + leftmargin), CSng(y_ue * 10 + 73 + topmargin), 53, 17.3F)
+                image11.Dispose()
+                barcode11.MessageFont.Dispose()
 
             End If
 
@@ -1206,7 +1211,7 @@ Public Class Cpt_A5_laser_collect_new
                 ' Outside preview, pages keep coming until il_page passes ToPage. The state is
                 ' then reset (key=0, il_page=1, printStart=True), so the next job starts again
                 ' from the first row.
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange <> System.Drawing.Printing.PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     printStart = False
                 Else
                     e.HasMorePages = False
