@@ -373,6 +373,8 @@ Public Class Cpt_A5_laser_time_a4
                 Dim img As Image = barCode.CreateMetafile()
 
                 e.Graphics.DrawImage(img, Convert.ToSingle(tmpleft * 10 + leftmargin) + 9, Convert.ToSingle(tmptop2 * 10 + topmargin) - 0.8F, 44, 12.3F)
+                img.Dispose()
+                barCode.Dispose()
 
                 '仕分けコード
                 Dim siwake1 As String
@@ -624,13 +626,17 @@ Public Class Cpt_A5_laser_time_a4
                 barCode.Value = "a" & r("toiawase").ToString & "a"
                 barCode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.millimeter
                 barCode.CheckDigit = False
-                barCode.MessageFont = New Font("Courier New", 7)
+                Dim msgFont As New Font("Courier New", 7)
+                barCode.MessageFont = msgFont
 
                 ' One metafile is drawn at two places in this block, 53 x 13 mm each. The second
                 ' block builds its own barcode and draws it 14 mm high.
                 Dim img As Image = barCode.CreateMetafile()
                 e.Graphics.DrawImage(img, Convert.ToSingle(tmpleft * 10 + 58 + leftmargin), Convert.ToSingle(tmptop2 * 10 + 78 + topmargin), 53, 13)
                 e.Graphics.DrawImage(img, Convert.ToSingle(tmpleft * 10 + 32 + leftmargin), Convert.ToSingle(tmptop2 * 10 + 125 + topmargin), 53, 13)
+                img.Dispose()
+                barCode.Dispose()
+                msgFont.Dispose()
             End If
 
             '受付日付
@@ -894,10 +900,14 @@ Public Class Cpt_A5_laser_time_a4
                 baseCode1.Value = "a" & r("toiawase").ToString & "a"
                 baseCode1.Unit = GrapeCity.Win.BarCode.ValueType.Unit.millimeter
                 baseCode1.CheckDigit = False
-                baseCode1.MessageFont = New Font("Courier New", 7)
+                Dim msgFont1 As New Font("Courier New", 7)
+                baseCode1.MessageFont = msgFont1
                 Dim img1 As Image = baseCode1.CreateMetafile()
                 e.Graphics.DrawImage(img1, Convert.ToSingle(tmpleft * 10 + 151 + leftmargin), Convert.ToSingle(tmptop2 * 10 + 75 + topmargin), 53, 14)
                 e.Graphics.DrawImage(img1, Convert.ToSingle(tmpleft * 10 + 133 + leftmargin), Convert.ToSingle(tmptop2 * 10 + 125 + topmargin), 53, 14)
+                img1.Dispose()
+                baseCode1.Dispose()
+                msgFont1.Dispose()
             End If
 
             '受付日付
@@ -1044,7 +1054,7 @@ Public Class Cpt_A5_laser_time_a4
                 ' il_page has already been advanced to the next page number, so output stops once
                 ' that number passes ToPage. The reset below leaves key, il_page and printStart
                 ' ready for another run.
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange <> System.Drawing.Printing.PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     ' Clearing printStart keeps the FromPage jump at the top from repeating on
                     ' later pages.
                     printStart = False
