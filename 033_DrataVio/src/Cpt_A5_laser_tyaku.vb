@@ -277,10 +277,15 @@ Public Class Cpt_A5_laser_tyaku
         ' This jumps to the first requested page when a page range is printed. It only runs on the
         ' first page of a job (printStart) and only when FromPage is above 1.
         If e.PageSettings.PrinterSettings.PrintRange = Printing.PrintRange.SomePages And e.PageSettings.PrinterSettings.FromPage > 1 And printStart = True Then
-            ' This needs an entry in pageStartKey for FromPage - 1, and only a preview pass adds
-            ' those entries. Printing a range without a preview first leaves the list holding just
-            ' 0, so any FromPage of 2 or more indexes past its end.
-            key = pageStartKey(e.PageSettings.PrinterSettings.FromPage - 1)
+            ' This uses the entry in pageStartKey for FromPage - 1, and only a preview pass adds
+            ' those entries. Without them, one row per page means page n starts at row n - 1; page
+            ' starts are then not recorded and the job stops after ToPage.
+            If pageStartKey.Count >= e.PageSettings.PrinterSettings.FromPage Then
+                key = pageStartKey(e.PageSettings.PrinterSettings.FromPage - 1)
+            Else
+                key = e.PageSettings.PrinterSettings.FromPage - 1
+                pagePreViewFlg = False
+            End If
             il_page = e.PageSettings.PrinterSettings.FromPage
         End If
 
@@ -362,6 +367,8 @@ Public Class Cpt_A5_laser_tyaku
                     End If
                     Dim mt3 As Image = Syubarnn.CreateMetafile
                     e.Graphics.DrawImage(mt3, Convert.ToSingle(ln * 10 + leftmargin) + 9, Convert.ToSingle(Y * 10 + topmargin) - 0.8F, 44, 12.3F)
+                    mt3.Dispose()
+                    Syubarnn.Dispose()
                     ''枠
                     Dim printwd1 As String
                     Dim printwd2 As String
@@ -613,9 +620,13 @@ Public Class Cpt_A5_laser_tyaku
 
                     st.Unit = ValueType.Unit.Mm
                     st.CheckDigit = False
-                    st.MessageFont = New Font("Courier New", 7)
+                    Dim msgfont As Font = New Font("Courier New", 7)
+                    st.MessageFont = msgfont
                     Dim mt As Image = st.CreateMetafile
                     e.Graphics.DrawImage(mt, Convert.ToSingle(ln * 10 + 54 + leftmargin), Convert.ToSingle(Y * 10 + 78 + topmargin), CDec(53), CDec(13))
+                    mt.Dispose()
+                    st.Dispose()
+                    msgfont.Dispose()
                 End If
                 '送り状発行日付
                 If mrow.Item("ukedt_print_kbn").ToString = "1" Then
@@ -907,9 +918,13 @@ GN_ULabel_99999:
 
                     st.Unit = ValueType.Unit.Mm
                     st.CheckDigit = False
-                    st.MessageFont = New Font("Courier New", 7)
+                    Dim msgfont As Font = New Font("Courier New", 7)
+                    st.MessageFont = msgfont
                     Dim mt As Image = st.CreateMetafile
                     e.Graphics.DrawImage(mt, Convert.ToSingle(ln * 10 + 151 + leftmargin), Convert.ToSingle(Y * 10 + 78 + topmargin), CDec(53), CDec(14))
+                    mt.Dispose()
+                    st.Dispose()
+                    msgfont.Dispose()
                 End If
                 '送り状発行日付
                 If mrow.Item("ukedt_print_kbn").ToString = "1" Then
@@ -1092,7 +1107,7 @@ GN_ULA_99999:
                 ' For a real print, printing stops after ToPage. il_page is raised before this
                 ' check. Example: FromPage 2, ToPage 3. After page 2, il_page becomes 3 and
                 ' printing continues; after page 3 it becomes 4, so HasMorePages is turned off.
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange <> System.Drawing.Printing.PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     printStart = False
                 Else
                     ' The job is stopped early, so the counters are reset here the same way as at
