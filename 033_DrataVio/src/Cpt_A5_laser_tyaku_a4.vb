@@ -300,12 +300,17 @@ Public Class Cpt_A5_laser_tyaku_a4
 
 
         ' When a page range starting after page 1 is printed, the first PrintPage call jumps to
-        ' the row recorded for that page in pageStartKey. This needs an earlier preview run that
-        ' reached that page, or the index is out of range. printStart keeps the jump to the first
-        ' page of the run only.
+        ' the row recorded for that page in pageStartKey. Without an earlier preview run that
+        ' reached that page, the start row is worked out from two rows per sheet and page starts
+        ' are not recorded. printStart keeps the jump to the first page of the run only.
         If e.PageSettings.PrinterSettings.PrintRange = PrintRange.SomePages And e.PageSettings.PrinterSettings.FromPage > 1 And printStart = True Then
             Dim pg As Integer = e.PageSettings.PrinterSettings.FromPage
-            key = pageStartKey(pg - 1)
+            If pg - 1 < pageStartKey.Count Then
+                key = pageStartKey(pg - 1)
+            Else
+                key = (pg - 1) * 2
+                pagePreViewFlg = False
+            End If
             il_page = e.PageSettings.PrinterSettings.FromPage
         End If
 
@@ -401,6 +406,8 @@ Public Class Cpt_A5_laser_tyaku_a4
                 End If
                 Dim img As System.Drawing.Image = oBarCode.CreateMetafile()
                 e.Graphics.DrawImage(img, CSng(prtx * 10 + leftmargin) + 9.0F, CSng(prty * 10 + topmargin) - 0.8F, 44.0F, 12.3F)
+                img.Dispose()
+                oBarCode.Dispose()
 
                 ' Prints the six characters as 2-2-2, for example "993999" gives "99-39-99".
                 Dim code1 As String = okuri_siwakeCd.Substring(0, 2)
@@ -666,9 +673,13 @@ Public Class Cpt_A5_laser_tyaku_a4
                 oBarCode17.Value = "a" & dsrow("toiawase").ToString & "a"
                 oBarCode17.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm     'mm単位です
                 oBarCode17.CheckDigit = False
-                oBarCode17.MessageFont = New Font("Courier New", 7) 'フォント・サイズの指定
+                Dim font17 As New Font("Courier New", 7)
+                oBarCode17.MessageFont = font17 'フォント・サイズの指定
                 Dim img17 As System.Drawing.Image = oBarCode17.CreateMetafile()
                 e.Graphics.DrawImage(img17, prtx * 10 + 54 + leftmargin, prty * 10 + 78 + topmargin, 53, 13)
+                img17.Dispose()
+                oBarCode17.Dispose()
+                font17.Dispose()
             End If
 
             ' The year is padded to 4 characters and its last two are kept, for example 2024 gives
@@ -950,9 +961,13 @@ Public Class Cpt_A5_laser_tyaku_a4
                 oBarCode17.Value = "a" & dsrow("toiawase").ToString & "a"
                 oBarCode17.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm     'mm単位です
                 oBarCode17.CheckDigit = False
-                oBarCode17.MessageFont = New Font("Courier New", 7) 'フォント・サイズの指定
+                Dim font17 As New Font("Courier New", 7)
+                oBarCode17.MessageFont = font17 'フォント・サイズの指定
                 Dim img17 As System.Drawing.Image = oBarCode17.CreateMetafile()
                 e.Graphics.DrawImage(img17, prtx * 10 + 151 + leftmargin, prty * 10 + 78 + topmargin, 53, 14)
+                img17.Dispose()
+                oBarCode17.Dispose()
+                font17.Dispose()
             End If
 
             If dsrow("ukedt_print_kbn").ToString = "1" Then
@@ -1130,7 +1145,7 @@ Public Class Cpt_A5_laser_tyaku_a4
             ' ToPage. Past it, the state is reset as at the end of the data, so the next run
             ' starts from row 0.
             If pagePreViewFlg = False Then
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange <> System.Drawing.Printing.PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     printStart = False
                 Else
                     e.HasMorePages = False
