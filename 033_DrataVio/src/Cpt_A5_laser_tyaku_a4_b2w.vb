@@ -388,6 +388,8 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                     Dim buf As Image = obj.CreateMetafile()
 
                     e.Graphics.DrawImage(buf, CSng(dp2 * 10 + leftmargin) + 9.0F, CSng(dp1 * 10 + topmargin) - 0.8F, 44.0F, 12.3F)
+                    buf.Dispose()
+                    obj.Dispose()
 
                     ' The readable form splits the six characters 2-2-2, for example "99-39-99".
                     ' Substring(1, 6) has already guaranteed six characters.
@@ -709,6 +711,9 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                     obj.MessageFont = New Font("Courier New", 7)
                     Dim buf As Image = obj.CreateMetafile()
                     e.Graphics.DrawImage(buf, dp2 * 10 + 54 + leftmargin, dp1 * 10 + 78 + topmargin, 53, 13)
+                    buf.Dispose()
+                    obj.MessageFont.Dispose()
+                    obj.Dispose()
 
                 End If
 
@@ -1007,6 +1012,9 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                     obj.MessageFont = New Font("Courier New", 7)
                     Dim buf As Image = obj.CreateMetafile()
                     e.Graphics.DrawImage(buf, dp2 * 10 + 147 + leftmargin, dp1 * 10 + 78 + topmargin, 53, 14)
+                    buf.Dispose()
+                    obj.MessageFont.Dispose()
+                    obj.Dispose()
 
                 End If
 
@@ -1208,7 +1216,7 @@ Public Class Cpt_A5_laser_tyaku_a4_b2w
                 pageStartKey.Add(Me.key)
             ElseIf pagePreViewFlg = False Then
                 'ページ指定印刷時 →指定ページまで印刷する
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange <> System.Drawing.Printing.PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     '一部印刷時の開始ページを一度変更したら１＝すべて印刷する場合も開始ページのデルフォルト=１へは戻らない為
                     '=３からなら＝すべて印刷時の開始ページを一度3ページ以降へ設定したら１ページに戻らない為　３以降印刷してしまった）
                     printStart = False
