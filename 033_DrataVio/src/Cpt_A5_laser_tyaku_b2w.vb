@@ -365,6 +365,7 @@ Public Class Cpt_A5_laser_tyaku_b2w
 
                 Dim img As Image = gcb_obj.CreateMetafile()
                 e.Graphics.DrawImage(img, CSng(ag_posx * 10 + leftmargin) + 9, CSng(ag_posy * 10 + topmargin) - 0.8F, 44.0F, 12.3F)
+                img.Dispose()
                 ' 仕訳コード
                 Dim siwake1 As String
                 Dim siwake2 As String
@@ -638,6 +639,8 @@ Public Class Cpt_A5_laser_tyaku_b2w
                 Dim img2 As Image = gcb_obj2.CreateMetafile()
 
                 e.Graphics.DrawImage(img2, CSng(ag_posx * 10 + 54 + leftmargin), CSng(ag_posy * 10 + 78 + topmargin), 53.0F, 13.0F)
+                img2.Dispose()
+                gcb_obj2.MessageFont.Dispose()
             End If
 
             If row("ukedt_print_kbn").ToString = "1" Then
@@ -930,6 +933,8 @@ Public Class Cpt_A5_laser_tyaku_b2w
 
                 ' The barcode value is the same as on the main copy, drawn 1 mm taller.
                 e.Graphics.DrawImage(img3, CSng(ag_posx * 10 + 147 + leftmargin), CSng(ag_posy * 10 + 78 + topmargin), 53.0F, 14.0F)
+                img3.Dispose()
+                gcb_obj3.MessageFont.Dispose()
             End If
 
             If row("ukedt_print_kbn").ToString = "1" Then
@@ -1091,7 +1096,7 @@ Public Class Cpt_A5_laser_tyaku_b2w
             ' reset the page state.
             If Not pagePreViewFlg Then
 
-                If Not il_page > e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange <> System.Drawing.Printing.PrintRange.SomePages OrElse Not il_page > e.PageSettings.PrinterSettings.ToPage Then
                     printStart = False
                 Else
                     e.HasMorePages = False
