@@ -268,8 +268,11 @@ Public Class Cpt_label_yupacket
     End Sub
 
     Private Sub pd_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pd.PrintPage
-        ' Only the first page of a preview or full run seeds the list, so page 1 starts at row 0.
-        If pagePreViewFlg And pageStartKey.Count = 0 Then  ' プレビュー、または印刷開始ボタンを押下したときのみ
+        ' Only the first page of a preview or full run seeds the list afresh, so page 1 starts at
+        ' row 0. A ranged print reads the list recorded by the preview, so it is kept then.
+        If pagePreViewFlg And key = 0 And Not (e.PageSettings.PrinterSettings.PrintRange = Printing.PrintRange.SomePages _
+         And e.PageSettings.PrinterSettings.FromPage > 1) Then  ' プレビュー、または印刷開始ボタンを押下したときのみ
+            pageStartKey.Clear()
             pageStartKey.Add(0)
         End If
 
@@ -399,11 +402,15 @@ Public Class Cpt_label_yupacket
                 baserc.Message = True
                 ' NW7 (Codabar) needs start and stop characters, so A wraps the tracking number.
                 baserc.Value = "A" & dr("toiawase").ToString & "A"
-                baserc.MessageFont = New Font("ＭＳ ゴシック", 8)
+                Dim msgFont As New Font("ＭＳ ゴシック", 8)
+                baserc.MessageFont = msgFont
                 Dim temp2 As Image = baserc.CreateMetafile()
                 ' Label origin in mm is the grid position times 10 plus the raw margin. The
                 ' barcode sits 35 mm below it, drawn at the same 45 x 13 mm size as BarSize.
                 e.Graphics.DrawImage(temp2, CType((xbasepos * 10) + leftmargin, Single), CType((ybasepos * 10) + topmargin, Single) + 35, 45, 13)
+                temp2.Dispose()
+                baserc.Dispose()
+                msgFont.Dispose()
             End If
 
             '郵便番号
