@@ -611,6 +611,8 @@ Public Class Cpt_laser_collect
 
                     b2 = barcode.CreateMetafile()
                     e.Graphics.DrawImage(b2, Convert.ToSingle(wksx * 10 + 3 + leftmargin), Convert.ToSingle(wksy * 10 + 67 + topmargin) - 1.0F, 30, 12.3F)
+                    b2.Dispose()
+                    barcode.Dispose()
 
                     ls_ba = ls_bb.Substring(0, 2)
                     Dim ls_bm As String = ls_bb.Substring(2, 2)
@@ -792,6 +794,9 @@ Public Class Cpt_laser_collect
 
                     b2 = barcode.CreateMetafile()
                     e.Graphics.DrawImage(b2, Convert.ToSingle(wksx * 10 + 49 + leftmargin), Convert.ToSingle(wksy * 10 + 146 + topmargin), 54, 14)
+                    b2.Dispose()
+                    barcode.MessageFont.Dispose()
+                    barcode.Dispose()
 
                 End If
 
@@ -1010,6 +1015,9 @@ Public Class Cpt_laser_collect
 
                     b2 = barcode.CreateMetafile()
                     e.Graphics.DrawImage(b2, Convert.ToSingle(wksx * 10 + 49 + leftmargin), Convert.ToSingle(wksy * 10 + 216 + topmargin), 54, 14)
+                    b2.Dispose()
+                    barcode.MessageFont.Dispose()
+                    barcode.Dispose()
                 End If
 
                 If ldrw_brew("ukedt_print_kbn").ToString = "1" Then
