@@ -631,6 +631,8 @@ Public Class Cpt_laser_collect_hikae
                     End If
                     Dim img As Image = gccode.CreateMetafile
                     e.Graphics.DrawImage(img, Convert.ToSingle(nposx * 10 + 3 + leftmargin), Convert.ToSingle(nposy * 10 + 67 + topmargin) - 1, 30, 12.3F)
+                    img.Dispose()
+                    gccode.Dispose()
 
                     Dim seisanki_1 As String = usehin.Substring(0, 2)
                     Dim seisanki_2 As String = usehin.Substring(2, 2)
@@ -790,9 +792,13 @@ Public Class Cpt_laser_collect_hikae
                     gctoiawase.Value = "a" & ds.Tables(0).Rows(headerindex).Item("toiawase").ToString & "a"
                     gctoiawase.Unit = 1
                     gctoiawase.CheckDigit = False
-                    gctoiawase.MessageFont = New Font("Courier New", 7)
+                    Dim msgFont As New Font("Courier New", 7)
+                    gctoiawase.MessageFont = msgFont
                     Dim img As Image = gctoiawase.CreateMetafile
                     e.Graphics.DrawImage(img, Convert.ToSingle(nposx * 10 + 49 + leftmargin), Convert.ToSingle(nposy * 10 + 146 + topmargin), 54, 14)
+                    img.Dispose()
+                    gctoiawase.Dispose()
+                    msgFont.Dispose()
 
                 End If
 
@@ -983,11 +989,15 @@ Public Class Cpt_laser_collect_hikae
                     gctoiawase.Value = "b" & ds.Tables(0).Rows(headerindex).Item("toiawase").ToString & "b"
                     gctoiawase.Unit = 1
                     gctoiawase.CheckDigit = False
-                    gctoiawase.MessageFont = New Font("Courier New", 7)
+                    Dim msgFont As New Font("Courier New", 7)
+                    gctoiawase.MessageFont = msgFont
                     gctoiawase.MessageVal = ds.Tables(0).Rows(headerindex).Item("toiawase").ToString
 
                     Dim img As Image = gctoiawase.CreateMetafile
                     e.Graphics.DrawImage(img, Convert.ToSingle(nposx * 10 + 49 + leftmargin), Convert.ToSingle(nposy * 10 + 216 + topmargin), 54, 14)
+                    img.Dispose()
+                    gctoiawase.Dispose()
+                    msgFont.Dispose()
 
                 End If
 
