@@ -231,7 +231,7 @@ Public Class Frm_b2members : Implements cls.If_plugin
                 Case "ComboBox" '
                     If ht(ctl.name.ToString) <> ctl.SelectedIndex Then Return False
                 Case "Panel", "GroupBox" '
-                    CheckEdit(ctl)
+                    If Not CheckEdit(ctl) Then Return False
                 Case "MaskedTextBox" '
                     If ht(ctl.name.ToString) <> ctl.text Then Return False
             End Select
@@ -332,12 +332,12 @@ Public Class Frm_b2members : Implements cls.If_plugin
         '基本情報部分追記
         sRes = sRes & "  <基本情報>"
         sRes = sRes & "   <IPアドレス>" + GetIpAddress() + "</IPアドレス>"
-        sRes = sRes & "   <顧客コード>" & txt_custid.Text & "</顧客コード>"
+        sRes = sRes & "   <顧客コード>" & System.Security.SecurityElement.Escape(txt_custid.Text) & "</顧客コード>"
         ' The branch element is left out entirely when the branch box is empty.
         If txt_cust_eda.Text <> "" Then
-            sRes = sRes & "   <顧客コード枝番>" & txt_cust_eda.Text & "</顧客コード枝番>"
+            sRes = sRes & "   <顧客コード枝番>" & System.Security.SecurityElement.Escape(txt_cust_eda.Text) & "</顧客コード枝番>"
         End If
-        sRes = sRes & "   <パスワード>" + txt_pass.Text + "</パスワード>"
+        sRes = sRes & "   <パスワード>" + System.Security.SecurityElement.Escape(txt_pass.Text) + "</パスワード>"
         sRes = sRes & " </基本情報>"
 
         '検索オプション部分追記
