@@ -867,7 +867,7 @@ Public Class Frm_ctrl_toiawase
                 Cls_Chk.Dispose()
                 Exit Sub
             Else
-                Dim neworigin As String = fps_list.Cells(row, 2).Value
+                Dim neworigin As String = fps_list.Cells(row, 2).Value.ToString.Replace("-", "")
 
                 ' Only an 11-digit start gets a check digit appended. Longer input is taken as
                 ' already having one.
@@ -911,7 +911,7 @@ Public Class Frm_ctrl_toiawase
 
                     ' This is a text comparison against the 11-digit prefixes of start and end. It
                     ' matches numeric order only while the strings have the same length.
-                    If target < fps_list.Cells(row, 2).Value.ToString.Substring(0, 11) OrElse target > fps_list.Cells(row, 3).Value.ToString.Substring(0, 11) Then
+                    If target < fps_list.Cells(row, 8).Value.ToString.Substring(0, 11) OrElse target > fps_list.Cells(row, 3).Value.ToString.Substring(0, 11) Then
                         fps_list.Cells(row, 4).Value = fps_list.Cells(row, 8).Value
                     End If
                 End If
@@ -947,7 +947,7 @@ Public Class Frm_ctrl_toiawase
                 Exit Sub
             Else
 
-                Dim neworigin As String = fps_list.Cells(row, 11).Value
+                Dim neworigin As String = fps_list.Cells(row, 11).Value.ToString.Replace("-", "")
 
                 If neworigin.Length = 11 Then
                     neworigin &= Cls_Chk.checkdigit(Gyosya, neworigin)
@@ -1060,6 +1060,7 @@ Public Class Frm_ctrl_toiawase
                         fps_list.Cells(Ct, 2).Value = row.TOI_NO
                         fps_list.Cells(Ct, 5).Value = row.TOI_YUKOKIGEN '有効期限
                         fps_list.Cells(Ct, 7).Value = 1
+                        mod_flg = True
                         SetToiawase(Ct)
 
                     End If
