@@ -181,7 +181,7 @@ Partial Public Class frm_uketuke
                                 If m_TownList.GetLength(1) = 1 Then
                                     If cm_TodokeTown.Items.Count > 0 Then
                                         Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "customer_add3", cm_TodokeTown.Items(0).Text.Split(" ")(2))
-                                        Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "customer_zip", Trim(m_TownList(0, Uc_detail1.GetValue(Uc_detail1.CurrentCellPosition.RowIndex, "is_todokeTown"))))
+                                        Uc_detail1.SetValue(Uc_detail1.CurrentCellPosition.RowIndex, "customer_zip", Trim(m_TownList(0, 0)))
                                     End If
 
                                 ElseIf m_TownList.GetLength(1) > 1 Then
