@@ -334,9 +334,9 @@ Partial Public Class frm_uketuke
     Private Sub ue_detail_syohin_new(ByVal row As Integer)
         Try
             ' GDI charset 128 is the Shift-JIS charset, which the Japanese font needs.
-            Me.Uc_detail1(row, "syohin_name1").Style.Font = New Font("MS ゴシック", 9.75!, FontStyle.Regular, GraphicsUnit.Point, (CByte(128)))
-            Me.Uc_detail1(row, "syohin_name2").Style.Font = New Font("MS ゴシック", 9.75!, FontStyle.Regular, GraphicsUnit.Point, (CByte(128)))
-            Me.Uc_detail1(row, "syohin_name3").Style.Font = New Font("MS ゴシック", 9.75!, FontStyle.Regular, GraphicsUnit.Point, (CByte(128)))
+            Me.Uc_detail1(row, "syohin_name1").Style.Font = New Font("ＭＳ ゴシック", 9.75!, FontStyle.Regular, GraphicsUnit.Point, (CByte(128)))
+            Me.Uc_detail1(row, "syohin_name2").Style.Font = New Font("ＭＳ ゴシック", 9.75!, FontStyle.Regular, GraphicsUnit.Point, (CByte(128)))
+            Me.Uc_detail1(row, "syohin_name3").Style.Font = New Font("ＭＳ ゴシック", 9.75!, FontStyle.Regular, GraphicsUnit.Point, (CByte(128)))
 
             '企画対応
             If Mod_variable.ClsGloval.ClsUnit.Keikaku Then
