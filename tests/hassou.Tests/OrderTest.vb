@@ -81,6 +81,29 @@ Public Class OrderTest
         End Using
     End Sub
 
+    ''' <summary>F4 in the sender's town after the city menu: a city with one town (新宿区) gets that town and its postal code.</summary>
+    <Fact>
+    Public Sub F4PutsTheOnlyTownOfTheCityAndItsPostalCode()
+        GallaNo.DBEZip.ZipDB.DicFolder = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Tel辞書", "市外市内局番・郵便番号辞書")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = OpenNew("3H3")
+            Dim head = Ui.Find(Of GcMultiRow)(form, "Uc_header1")
+            Ui.Click(head, 0, "cb_new")
+            Ui.Type(head, 0, "customer_tel", "03-3211-1111")
+            head.CurrentCellPosition = New CellPosition(0, "customer_add1")
+            head.CurrentCellPosition = New CellPosition(0, "customer_add2")
+            Dim menu = DirectCast(form.GetType().GetProperty("cm_Iraicity", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), ContextMenuStrip)
+            menu.Items.Cast(Of ToolStripItem).First(Function(i) i.Text.EndsWith("新宿区")).PerformClick()
+            menu.Hide()
+            head.CurrentCellPosition = New CellPosition(0, "customer_add3")
+            Assert.True(head.BeginEdit(True))
+            Dim editor = DirectCast(GetType(GcMultiRow).GetField("editor", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(head), Control)
+            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(editor, {New KeyEventArgs(Keys.F4)})
+            Assert.Equal("新宿", head.GetValue(0, "customer_add3"))
+            Assert.Equal("1600022", head.GetValue(0, "customer_zip"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub NewOrderWithNewSenderAndRecipientIsSaved()
         Dim messages = Dialogs.CollectMessages()
