@@ -41,4 +41,30 @@ Public Class SeikyuTaisyoTest
         Assert.Equal("1", Db.Scalar("SELECT seikyu_taisyo_flg FROM Buy WHERE company_cd = @p0 AND Customer_name = N'請求花子'", company))
     End Sub
 
+    ''' <summary>Billing at intake chosen on the option screen (seikyu_print=0) while the billing unit is off: a new order is still billed at slip issue and not paid.</summary>
+    <Fact>
+    Public Sub WithoutTheBillingUnitANewOrderIsNotBilledAtIntake()
+        Dialogs.CollectMessages()
+        Dim before = "1"
+        cmn.cmnModule.GetIniFile("tyumonsyo", "seikyu_print", before)
+        cmn.cmnModule.SetIniFile("tyumonsyo", "seikyu_print", "0")
+        Try
+            ProgramSettings.PointAtTestDatabase("hassou", "TAKUHAIPConnectionString")
+            Dim g = Ui.Glovals("3T2")
+            g.gs_inidenpyo = "101"
+            g.ClsUnit.Seikyu = False
+            Using form As New hassou.frm_uketuke(g)
+                form.SetValue(g)
+                form.ue_new()
+                form.Show()
+                Application.DoEvents()
+                Dim head = Ui.Find(Of GcMultiRow)(form, "Uc_header1")
+                Assert.Equal("1", head.GetValue(0, "seikyu_taisyo_flg"))
+                Assert.Equal("0", head.GetValue(0, "nyukin_kakutei_flg"))
+            End Using
+        Finally
+            cmn.cmnModule.SetIniFile("tyumonsyo", "seikyu_print", before)
+        End Try
+    End Sub
+
 End Class
