@@ -402,7 +402,7 @@ Public Class uc_irai
                                                     If m_TownList.GetLength(1) = 1 Then
                                                         If cm_town.Items.Count > 0 Then
                                                             fps_list.Cells(4, 5).Value = cm_town.Items.Item(0).Text.Split(" ")(2)
-                                                            fps_list.Cells(3, 2).Value = Trim(m_TownList(0, CInt(is_town)))
+                                                            fps_list.Cells(3, 2).Value = Trim(m_TownList(0, 0))
                                                             RaiseEvent ib_Change()
                                                             modchangeflg = True
                                                         End If
@@ -2020,8 +2020,7 @@ Public Class uc_irai
         iListCount = m_ZipObj.FindTown(m_TelNo, True, p_Ken, p_Option)
 
         If iListCount > 0 Then
-            ' This array gets one more column than hits, unlike the prefecture and city arrays.
-            ReDim m_TownList(4, iListCount)
+            ReDim m_TownList(4, iListCount - 1)
 
             Dim objChildButton As New List(Of ToolStripMenuItem)
 
