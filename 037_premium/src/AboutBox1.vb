@@ -102,11 +102,14 @@ Public NotInheritable Class AboutBox1
         Dim myGraphics As Graphics = Me.CreateGraphics()
         Dim s As Size = Me.Size
         ' The bitmap takes its resolution from the form's Graphics.
+        If memoryImage IsNot Nothing Then memoryImage.Dispose()
         memoryImage = New Bitmap(s.Width, s.Height, myGraphics)
+        myGraphics.Dispose()
         Dim memoryGraphics As Graphics = Graphics.FromImage(memoryImage)
         ' This copies screen pixels, not the form's own drawing. Me.Size includes the border and
         ' title bar, and any window overlapping the form is captured too.
         memoryGraphics.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, s)
+        memoryGraphics.Dispose()
 
     End Sub
     Private Sub printDocument1_PrintPage(ByVal sender As Object, _
