@@ -112,6 +112,21 @@ Public Class MasterTest
     End Sub
 
     <Fact>
+    Public Sub CustomerClassIsRenamedTwice()
+        Dim messages = Dialogs.CollectMessages()
+        Using form = Open(Of kihon.Frm_cust_bunrui)("981")
+            Dim grid = Find(Of FpSpread)(form, "fp_list")
+            For Each name In {"常連", "上得意", "特選"}
+                Type(grid, 0, 0, name)
+                Press(form, "cb_update")
+            Next
+        End Using
+        Dim rows = Db.Rows("SELECT cust_bunrui FROM m_cust_bunrui WHERE company_cd = '981'")
+        Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal("特選", rows.Rows(0)("cust_bunrui"))
+    End Sub
+
+    <Fact>
     Public Sub ProductIsSavedWithItsClass()
         Db.Exec("INSERT INTO m_hinsyu (hinsyu_cd, hinsyu_name, company_cd) VALUES ('B01', N'野菜', '826')")
         Dim messages = Dialogs.CollectMessages()
@@ -174,6 +189,17 @@ Public Class MasterTest
             Press(form, "cb_update")
         End Using
         Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM Customer WHERE company_cd = '828' AND non_search_flg = '1'")))
+    End Sub
+
+    <Fact>
+    Public Sub AllOnAsksToBeSavedOnClose()
+        Db.Exec("INSERT INTO Customer (Customer_id, company_cd, Customer_name, Customer_kana, non_search_flg) VALUES (1, '982', N'山田', N'ﾔﾏﾀﾞ', '0')")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = Open(Of kihon.Frm_cust_search_flg)("982")
+            Press(form, "cb_on")
+            form.Close()
+        End Using
+        Assert.Contains("表示されているデータには変更が加えられています。保存しますか？", messages)
     End Sub
 
     <Fact>
