@@ -110,7 +110,7 @@ Public Class Frm_Preview
             printDialog.PrinterSettings.MinimumPage = 1
             printDialog.PrinterSettings.FromPage = printDialog.PrinterSettings.MinimumPage
             printDialog.PrinterSettings.ToPage = printDialog.PrinterSettings.MaximumPage
-            printDialog.PrintToFile = True
+            printDialog.PrintToFile = False
             printDialog.AllowSelection = True
             printDialog.AllowSomePages = True
             printDialog.PrinterSettings.Copies = 1
