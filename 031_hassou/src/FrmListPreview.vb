@@ -196,7 +196,7 @@ Partial Public Class FrmListPreview
 
 
             'ファイルに出力のチェックボックス表示
-            cd.PrintToFile = True
+            cd.PrintToFile = False
 
             'ページ指定ボタン表示
             cd.AllowSelection = True
