@@ -123,7 +123,7 @@ Public Class FrmPreview
                     .FromPage = 1
                     .ToPage = 32767
                 End With
-                .PrintToFile = True
+                .PrintToFile = False
                 .AllowSelection = True
                 .AllowSomePages = True
                 .PrinterSettings.Copies = 1
