@@ -174,7 +174,7 @@ Public Class FrmListYoteiPreview
             PrintDialog1.PrinterSettings.MinimumPage = 1
             PrintDialog1.PrinterSettings.FromPage = PrintDialog1.PrinterSettings.MinimumPage
             PrintDialog1.PrinterSettings.ToPage = PrintDialog1.PrinterSettings.MaximumPage
-            PrintDialog1.PrintToFile = True
+            PrintDialog1.PrintToFile = False
             PrintDialog1.AllowSelection = True
             PrintDialog1.AllowSomePages = True
 
