@@ -312,7 +312,7 @@ Public Class Frm_task_print
             PrintDialog1.PrinterSettings.FromPage = 1
             PrintDialog1.PrinterSettings.ToPage = Int16.MaxValue
 
-            PrintDialog1.PrintToFile = True
+            PrintDialog1.PrintToFile = False
 
             '範囲選択を有効化する
             PrintDialog1.AllowSelection = True
