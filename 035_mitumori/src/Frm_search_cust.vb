@@ -41,6 +41,10 @@ Public Class Frm_search_cust
 
             If result = DialogResult.Yes Then
                 ue_update()
+                If mod_flg Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
 
@@ -640,7 +644,6 @@ Public Class Frm_search_cust
 
         Try
 
-            ' Every row's flag is reset to 0 on the way through, flagged or not.
             Do While cnt < fps_list.RowCount
                 If fps_list.Cells(cnt, 19).Value = 1 Then
 
@@ -693,11 +696,14 @@ Public Class Frm_search_cust
                         Exit Sub
                     End If
                 End If
-                fps_list.Cells(cnt, 19).Value = 0
                 cnt = cnt + 1
             Loop
 
             Tran.Commit()
+            ' Every row's flag is reset to 0 once the save is committed, flagged or not.
+            For cnt = 0 To fps_list.RowCount - 1
+                fps_list.Cells(cnt, 19).Value = 0
+            Next
 
         Catch ex As Exception
             '失敗したときの処理
@@ -817,6 +823,7 @@ Public Class Frm_search_cust
             frm.CustKbn = EnumCustomerKbn.Seikyu
             frm.RowStatus = EnumRowStatus.ModifyRow
             frm.ShowDialog()
+            frm.Dispose()
 
             ' The list is reloaded after the dialog, and the old row index restores the scroll
             ' position. The catch covers a list that is now shorter.
@@ -1382,7 +1389,11 @@ Public Class Frm_search_cust
         Dim Cn As New System.Data.OleDb.OleDbConnection
 
         'データベース接続
-        If Not MSSSqlConnect(Cn, True) Then Return False
+        If Not MSSSqlConnect(Cn, True) Then
+            prgfrm.Close()
+            prgfrm.Dispose()
+            Return False
+        End If
         '開く
         Try
             Cn.Open()
@@ -1392,6 +1403,8 @@ Public Class Frm_search_cust
             End If
             Me.Cursor = Cursors.Default
             MessageBox.Show("接続に失敗しました。")
+            prgfrm.Close()
+            prgfrm.Dispose()
             Return False
         End Try
 
@@ -1409,6 +1422,8 @@ Public Class Frm_search_cust
             If ParmExecuteTranSaction(sql, para, values, Cn, Tran, True) = False Then
                 Tran.Rollback()
                 If Cn.State = ConnectionState.Open Then Cn.Close()
+                prgfrm.Close()
+                prgfrm.Dispose()
                 Return False
             End If
 
@@ -1434,6 +1449,8 @@ Public Class Frm_search_cust
                 If ParmExecuteTranSaction(sql, para, values, Cn, Tran, True) = False Then
                     Tran.Rollback()
                     If Cn.State = ConnectionState.Open Then Cn.Close()
+                    prgfrm.Close()
+                    prgfrm.Dispose()
                     Return False
                 End If
 
