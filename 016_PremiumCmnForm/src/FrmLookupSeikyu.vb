@@ -487,10 +487,10 @@ Public Class FrmLookupSeikyu
         Dim sortInfoArr(0) As SortInfo
         If sort = FarPoint.Win.Spread.Model.SortIndicator.None Or sort = FarPoint.Win.Spread.Model.SortIndicator.Descending Then
             fps_list.Columns(e.Column).SortIndicator = SortIndicator.Ascending
-            sortInfoArr(0) = New SortInfo(e.Column, True)
+            sortInfoArr(0) = New SortInfo(If(e.Column = 0, 14, e.Column), True)
         Else
             fps_list.Columns(e.Column).SortIndicator = SortIndicator.Descending
-            sortInfoArr(0) = New SortInfo(e.Column, False)
+            sortInfoArr(0) = New SortInfo(If(e.Column = 0, 14, e.Column), False)
         End If
 
         ' RowCount - 1 rows are sorted, so the trailing count row stays at the bottom.
