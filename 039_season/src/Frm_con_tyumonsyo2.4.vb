@@ -432,6 +432,11 @@ Partial Public Class Frm_con_tyumonsyo2
 
         '年度
         If ClsGloval.beforyear <> Nothing Then
+            If ClsGloval.gdt_kijun = Nothing Then
+                MessageBox.Show("日付の指定に誤りがあります。" & vbCrLf & "確認して入力し直して下さい。")
+                txt_kijun.Select()
+                Exit Sub
+            End If
             '基準日を指定
             Dim getday As DateTime = ClsGloval.gdt_kijun.AddDays(-1)
 
