@@ -434,6 +434,11 @@ Partial Public Class Frm_con_tyumonsyo2Free
         ' 年数
         '-----------------------------------------------
         If ClsGloval.beforyear <> 0 Then
+            If ClsGloval.gdt_kijun = Nothing Then
+                MessageBox.Show("日付の指定に誤りがあります。" & vbCrLf & "確認して入力し直して下さい。")
+                txt_kijun.Select()
+                Exit Sub
+            End If
             Dim kijun As Date '基準日を-1された日付
             ' The window runs from the base date minus N years up to the day before the base date,
             ' so slips on the base date itself are left out.
