@@ -27,8 +27,9 @@ Public Module Dialogs
     Private messageTimer As Timer
 
     ''' <summary>Closes every message box the program shows from now on, keeping their texts in the list returned
-    ''' (a later call starts a new list, on a timer of the calling test's thread: xunit moves between threads).</summary>
-    Public Function CollectMessages() As List(Of String)
+    ''' (a later call starts a new list, on a timer of the calling test's thread: xunit moves between threads).
+    ''' With answerYes a box that asks Yes/No is answered Yes instead.</summary>
+    Public Function CollectMessages(Optional answerYes As Boolean = False) As List(Of String)
         Dim seen As New List(Of String)
         If messageTimer IsNot Nothing Then messageTimer.Stop()
         messageTimer = New Timer With {.Interval = 100}
@@ -37,7 +38,8 @@ Public Module Dialogs
                                               If f.GetType().Name <> "MessageBoxForm" Then Continue For
                                               Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
                                               seen.Add(CStr(field.GetValue(f)))
-                                              f.Close()
+                                              Dim yes = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) answerYes AndAlso b.Text = "Yes")
+                                              If yes IsNot Nothing Then yes.PerformClick() Else f.Close()
                                           Next
                                       End Sub
         messageTimer.Start()

@@ -124,6 +124,44 @@ Public Class CustomerTest
     End Sub
 
     <Fact>
+    Public Sub ClosingIsStoppedWhenTheSaveIsRefused()
+        Db.Exec("INSERT INTO Customer (Customer_id, company_cd, Customer_name, Customer_kana, non_search_flg, send_flg) VALUES (3, '954', N'区分太郎', N'ｸﾌﾞﾝ', '0', '1')")
+        Dim messages = Dialogs.CollectMessages(answerYes:=True)
+        Using form = SearchAll("954")
+            Dim grid = MasterTest.Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list")
+            grid.ActiveSheet.Cells(0, 10).Value = False
+            MasterTest.Type(grid, 0, 1, "区分なし")
+            form.Close()
+            Assert.Contains("1行目の区分が入力されていません。", messages)
+            Assert.False(form.IsDisposed)
+        End Using
+        Dialogs.CollectMessages()
+    End Sub
+
+    <Fact>
+    Public Sub DetailedSearchWithAProductKindButNoProductTicked()
+        Db.Exec("INSERT INTO Customer (Customer_id, company_cd, Customer_name, Customer_kana, non_search_flg, send_flg) VALUES (1, '955', N'購入者', N'ｱ', '0', '1')")
+        Db.Exec("INSERT INTO Buy (Denno, den_toroku_dt, Customer_id, company_cd) VALUES (1, '2024-05-10', 1, '955')")
+        Db.Exec("INSERT INTO Buy_detail (Denno, den_toroku_dt, row_no, Customer_id, syohin_id1, syohin_name1, Syohin_su1, sort_no, company_cd) VALUES (1, '2024-05-10', 1, 1, 'Z955', N'柚子', 1, 1, '955')")
+        Dim messages = Dialogs.CollectMessages()
+        Using form = MasterTest.Open(Of kihon.Frm_search_cust)("955")
+            Dialogs.OnNextDialog(Sub(condition)
+                                     MasterTest.Find(Of RadioButton)(condition, "rb_irai").Checked = True
+                                     MasterTest.Find(Of RadioButton)(condition, "rb_uke_dt").Checked = True
+                                     MasterTest.Find(Of Control)(condition, "txt_dts").Text = "2024/05/01"
+                                     MasterTest.Find(Of Control)(condition, "txt_dte").Text = "2024/05/31"
+                                     MasterTest.Find(Of RadioButton)(condition, "rb_syohin").Checked = True
+                                     MasterTest.Press(condition, "cb_search")
+                                 End Sub)
+            Dim detail = DirectCast(form.GetType().GetProperty("toolmenu_detail", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), ToolStripMenuItem)
+            detail.PerformClick()
+            Dim sheet = MasterTest.Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list").ActiveSheet
+            Assert.Equal(1, sheet.RowCount)
+            Assert.Equal("購入者", sheet.Cells(0, 1).Value)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub BarcodeLabelsArePrinted()
         Db.Exec("INSERT INTO Customer (Customer_id, company_cd, Customer_name, Customer_kana, Customer_zip, Customer_add1, non_search_flg, send_flg) VALUES (1, '838', N'ラベル太郎', N'ﾗﾍﾞﾙ', '1000001', N'東京都千代田区', '0', '1')")
         Dim messages = Dialogs.CollectMessages()
