@@ -165,6 +165,32 @@ Public Class CarrierScreensTest
     End Sub
 
     <Fact>
+    Public Sub OwnTrackingNumbersMayBeTypedWithHyphens()
+        Db.Exec("DELETE FROM m_ctrl_toiawase WHERE company_cd = 'CT2'")
+        Db.Exec("INSERT INTO m_ctrl_toiawase (company_cd, gyosya_cd, syubetu) VALUES ('CT2', 1, '1')")
+        Dim messages = AnswerYes("割当数と開始番号は一度入力すると修正できません。")
+        Try
+            Using form = Open(New DrataVio.Frm_ctrl_toiawase, "CT2")
+                Dim grid = Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list")
+                ' The start numbers as printed on the carrier's sheet, which the screen's check accepts.
+                For Each cell In {New With {.Col = 1, .Text = "3"}, New With {.Col = 2, .Text = "1000-0000-001"}, New With {.Col = 10, .Text = "2"}, New With {.Col = 11, .Text = "2000-0000-001"}}
+                    grid.ActiveSheet.SetActiveCell(0, cell.Col)
+                    grid.EditMode = True
+                    grid.EditingControl.Text = cell.Text
+                    grid.EditMode = False
+                Next
+                Find(Of Button)(form, "cb_update").PerformClick()
+            End Using
+
+            Dim row = Db.Rows("SELECT toiawase_s, toiawase_e, toiawase_s1, toiawase_e1 FROM m_ctrl_toiawase WHERE company_cd = 'CT2'").Rows(0)
+            Assert.Equal({"100000000015", "100000000030", "200000000012", "200000000023"}, {row("toiawase_s"), row("toiawase_e"), row("toiawase_s1"), row("toiawase_e1")})
+        Finally
+            answering.Stop()
+            Db.Exec("DELETE FROM m_ctrl_toiawase WHERE company_cd = 'CT2'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub YuPacketSealsArePrintedFromThePreviewAfterTheStartPosition()
         Db.Exec("DELETE FROM KronekoB2")
         For Each table In {"Buy", "Buy_detail", "buy_detail_syohin", "Print_status"}
