@@ -66,7 +66,7 @@ Partial Public Class frm_uketuke
                 .PrinterSettings.FromPage = .PrinterSettings.MinimumPage
                 .PrinterSettings.ToPage = .PrinterSettings.MaximumPage
 
-                .PrintToFile = True
+                .PrintToFile = False
                 .AllowSelection = True
                 .AllowSomePages = True 'If set to True, enables the Select print range 
 
