@@ -132,22 +132,20 @@ Partial Public Class frm_uketuke
         Me.Uc_detail1.ShortcutKeyManager.Register(SelectionActions.MoveToNextCell, System.Windows.Forms.Keys.Return)
 
 
-        ' This path is relative, so it resolves against the current working directory, not the
-        ' application folder used elsewhere in this form.
-        If My.Computer.FileSystem.FileExists("peltavio.dll") = True Then
+        If My.Computer.FileSystem.FileExists(Application.StartupPath & "\peltavio.dll") = True Then
             Me.cb_list.Visible = True
         Else
             Me.cb_list.Visible = False
         End If
 
         '配送伝票ボタンの見た目を納品日に
-        If My.Computer.FileSystem.FileExists("galvodor.dll") = True Or My.Computer.FileSystem.FileExists("bellerex.dll") = True Then
+        If My.Computer.FileSystem.FileExists(Application.StartupPath & "\galvodor.dll") = True Or My.Computer.FileSystem.FileExists(Application.StartupPath & "\bellerex.dll") = True Then
             Me.cb_picking.Visible = True
             Me.Label2.Text = "納品日"
         Else
             Me.cb_picking.Visible = False
         End If
-        If My.Computer.FileSystem.FileExists("dordatra.exe") = True Then
+        If My.Computer.FileSystem.FileExists(Application.StartupPath & "\dordatra.exe") = True Then
             Me.Button1.Visible = True
         Else
             Me.Button1.Visible = False
