@@ -54,13 +54,16 @@ Public Class Frm_cust
 
         Dim retValue As DialogResult
 
-        ' The prompt defaults to No, and closing is never cancelled, so the form closes whatever
-        ' the answer or the save result.
+        ' The prompt defaults to No. A save that is answered Yes and then refused keeps the form open.
         If mod_flg Then
             retValue = MessageBox.Show("表示されているデータには変更が加えられています。保存しますか？", "保存の確認",
                                             MessageBoxButtons.YesNo, MessageBoxIcon.None, MessageBoxDefaultButton.Button2)
             If retValue = Windows.Forms.DialogResult.Yes Then
                 Call ue_update()
+                If mod_flg Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
 
