@@ -1172,7 +1172,7 @@ Public Class Cpt_A5_inkjet_collect_a4
                 If pagePreViewFlg = False Then
                     ' In a real print, stop once the next page number passes ToPage. key, il_page
                     ' and printStart are reset so the next job starts again from the first row.
-                    If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                    If e.PageSettings.PrinterSettings.PrintRange <> System.Drawing.Printing.PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                         printStart = False
                     Else
                         e.HasMorePages = False
