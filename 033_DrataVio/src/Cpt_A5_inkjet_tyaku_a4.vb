@@ -1244,7 +1244,7 @@ Public Class Cpt_A5_inkjet_tyaku_a4
                 ' Outside the preview, stop once the page just drawn was ToPage. Example: with
                 ' ToPage 3, il_page becomes 4 after page 3 and printing ends, with the counters
                 ' reset for the next job.
-                If il_page > e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange = System.Drawing.Printing.PrintRange.SomePages AndAlso il_page > e.PageSettings.PrinterSettings.ToPage Then
                     e.HasMorePages = False
                     key = 0
                     il_totalpage = il_page
