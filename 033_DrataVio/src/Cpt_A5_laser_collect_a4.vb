@@ -1089,7 +1089,7 @@ Public Class Cpt_A5_laser_collect_a4
                 ' FromPage 2 and ToPage 3 print pages 2 and 3. After page 3, il_page becomes 4,
                 ' which exceeds ToPage, so the job ends and the counters are reset for the next
                 ' run.
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange <> System.Drawing.Printing.PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     printStart = False
                 Else
                     e.HasMorePages = False
