@@ -1123,7 +1123,7 @@ Public Class Cpt_A5_laser_collect_a4_new
             ' Later passes stop once il_page passes ToPage. They reset key and the page counters
             ' so the next job starts at row 0.
             If Not pagePreViewFlg Then
-                If il_page <= e.PageSettings.PrinterSettings.ToPage Then
+                If e.PageSettings.PrinterSettings.PrintRange <> System.Drawing.Printing.PrintRange.SomePages OrElse il_page <= e.PageSettings.PrinterSettings.ToPage Then
                     ' Keeps the FromPage jump from running again on later pages of this job.
                     printStart = False
                 Else
