@@ -89,4 +89,23 @@ Public Class LabelPrintTest
         Assert.NotNull(Printed.PdfWith(started, "3456-78"))
     End Sub
 
+    <Fact>
+    Public Sub AnA5PreviewDrawnAgainKeepsEveryLabel()
+        ' The trial slips (test mode): three sample rows, one A5 label a page.
+        Dim globals = GetType(DrataVio.StartModule).Assembly.GetType("DrataVio.Mod_variable")
+        globals.GetField("ClsGloval").SetValue(Nothing, Global001())
+        globals.GetField("gs_dentype").SetValue(Nothing, "151")
+        Dim slip As New DrataVio.Cpt_A5_laser
+        slip.ue_query(0, 0, True)
+        ' The preview control prints the document again whenever its zoom changes, with the print range left at all pages.
+        Dim pages As New List(Of Integer)
+        For Each pass In {1, 2}
+            Dim preview As New Printing.PreviewPrintController
+            slip.pd.PrintController = preview
+            slip.pd.Print()
+            pages.Add(preview.GetPreviewPageInfo().Length)
+        Next
+        Assert.Equal({3, 3}, pages)
+    End Sub
+
 End Class
