@@ -664,7 +664,7 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
                 l_list.stringLT(str_toiawase.Substring(0, 4) + "-" + str_toiawase.Substring(4, 4) + "-" + str_toiawase.Substring(8, 4), (wk_x + 8.9) + 6.0, (wk_y + 1.3) + 7.9, 10, 2.3, 0.5)
 
                 Dim barstr As New GrapeCity.Win.BarCode.GcBarCode
-                barstr.Type = GrapeCity.Win.BarCode.ValueType.BarType.Itf
+                barstr.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW7
                 barstr.Value = "a" + dr.Item("toiawase").ToString + "a"
 
                 barstr.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Pixel
@@ -951,7 +951,7 @@ Public Class Cpt_A5_laser_collect_a4_b2w_new
             If str_toiawase <> "" Then
                 l_list.stringLC(str_toiawase.Substring(0, 4) + "-" + str_toiawase.Substring(4, 4) + "-" + str_toiawase.Substring(8, 4), wk_x + 17.6, wk_y + 0.2, 10, 2.3, 0.5)
                 Dim barstr As New GrapeCity.Win.BarCode.GcBarCode
-                barstr.Type = GrapeCity.Win.BarCode.ValueType.BarType.Itf
+                barstr.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW7
 
                 barstr.Value = "b" + dr.Item("toiawase").ToString + "b"
 
