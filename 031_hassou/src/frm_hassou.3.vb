@@ -333,7 +333,7 @@ Partial Public Class frm_hassou
                 If ld_row = (fps_list2.RowCount - 1) And ld_col = 0 Then
                     ' A row is only posted and a new row appended when column 0 holds a value; an
                     ' empty scan cell stops here and the cursor stays put.
-                    If fps_list2.Cells(ld_row, 0).Value IsNot Nothing OrElse fps_list2.Cells(ld_row, 0).Value <> "" Then
+                    If fps_list2.Cells(ld_row, 0).Value IsNot Nothing AndAlso fps_list2.Cells(ld_row, 0).Value <> "" Then
                         ' The result of ue_update_hassou is not checked, so a new row is added
                         ' after failures and already-set rows as well.
                         ue_update_hassou(ld_row)
