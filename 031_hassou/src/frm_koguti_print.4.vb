@@ -247,7 +247,7 @@ Partial Public Class frm_koguti_print
                 Dim ll_col As Integer
                 ll_col = fps_list.ActiveColumnIndex
                 If ll_row = fps_list.RowCount - 1 And ll_col = 1 Then
-                    ll_row = ll_row + 1     '下の行へ移動
+                    ll_row = fps_list.RowCount - 1     '最終行に留まる
                     ll_col = 0              '列を先頭列へ移動
                 ElseIf ll_col = 1 Then
                     ll_row = ll_row + 1     '下の行へ移動
