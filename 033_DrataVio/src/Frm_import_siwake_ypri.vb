@@ -11,6 +11,7 @@ Public Class Frm_import_siwake_ypri
         folder_dialog.Description = "フォルダーを指定してください"
         result = folder_dialog.ShowDialog()
         If result = DialogResult.Cancel Then
+            folder_dialog.Dispose()
             Return
         End If
         txt_zip.Text = folder_dialog.SelectedPath
@@ -26,7 +27,7 @@ Public Class Frm_import_siwake_ypri
     End Sub
 
     ''' <summary>
-    ''' Empties Shiwake_ypri, reads every line of ZIPSIWAKE.TXT into memory, then bulk-copies all
+    ''' Reads every line of ZIPSIWAKE.TXT into memory, empties Shiwake_ypri, then bulk-copies all
     ''' rows in one pass.
     ''' </summary>
     Private Sub ue_import()
@@ -58,16 +59,6 @@ Public Class Frm_import_siwake_ypri
             If System.IO.File.Exists(txt_zip.Text & "\ZIPSIWAKE.TXT") Then
             Else
                 MessageBox.Show("郵便仕分マスタ(ZIPSIWAKE.TXT)のファイルが見つかりません。")
-                Me.Cursor = Cursors.Default
-                Exit Sub
-            End If
-            lbl_SYORI.Text = "郵便仕分マスタを初期化中..."
-            Me.Refresh()
-            ' Lets the label repaint before the blocking TRUNCATE runs.
-            Call System.Windows.Forms.Application.DoEvents()
-            Sql = "TRUNCATE TABLE Shiwake_ypri"
-            ' The table is emptied before the file is read, so any later abort leaves it empty.
-            If MySqlDelete(Sql, True) = False Then
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
@@ -104,6 +95,16 @@ Public Class Frm_import_siwake_ypri
             Loop
 
             sr.Dispose()
+            lbl_SYORI.Text = "郵便仕分マスタを初期化中..."
+            Me.Refresh()
+            ' Lets the label repaint before the blocking TRUNCATE runs.
+            Call System.Windows.Forms.Application.DoEvents()
+            Sql = "TRUNCATE TABLE Shiwake_ypri"
+            ' The table is emptied only after the whole file has been read and checked.
+            If MySqlDelete(Sql, True) = False Then
+                Me.Cursor = Cursors.Default
+                Exit Sub
+            End If
         Catch ex As Exception
             ' The Finally block still resets the cursor after this exit.
             MessageBox.Show(ex.Message)
@@ -114,18 +115,25 @@ Public Class Frm_import_siwake_ypri
         End Try
         ' No column mappings are set, so columns copy by position and must match the table's
         ' column order.
-        Using bcp As SqlBulkCopy = New SqlBulkCopy(GetSQLCLIConnectionString())
-            With bcp
-                .DestinationTableName = "Shiwake_ypri"
-                .BulkCopyTimeout = 180
-                AddHandler .SqlRowsCopied,
-                New SqlRowsCopiedEventHandler(AddressOf OnSqlRowsCopied)
-                ' Progress is reported every 1000 rows; a file under 1000 lines never updates the
-                ' label.
-                .NotifyAfter = 1000
-                .WriteToServer(dt_import)
-            End With
-        End Using
+        Try
+            Using bcp As SqlBulkCopy = New SqlBulkCopy(GetSQLCLIConnectionString())
+                With bcp
+                    .DestinationTableName = "Shiwake_ypri"
+                    .BulkCopyTimeout = 180
+                    AddHandler .SqlRowsCopied,
+                    New SqlRowsCopiedEventHandler(AddressOf OnSqlRowsCopied)
+                    ' Progress is reported every 1000 rows; a file under 1000 lines never updates the
+                    ' label.
+                    .NotifyAfter = 1000
+                    .WriteToServer(dt_import)
+                End With
+            End Using
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            dt_import.Dispose()
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End Try
         dt_import.Dispose()
         Call sWaitTime(1000, "完了しました")
         'Cursorを元に戻す
