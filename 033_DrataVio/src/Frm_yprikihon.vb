@@ -216,6 +216,7 @@ Public Class Frm_yprikihon
     Private Sub ue_update()
         Dim i As Integer = 0
         Dim ls_sql, ls_cool As String
+        Dim lb_xml As Boolean = True
         Dim ls_para() As String
         Dim ls_params() As String
         If ue_preupdate() = False Then
@@ -257,13 +258,16 @@ Public Class Frm_yprikihon
                     Next
 
                 End If
-                ' Any failure in this file step is swallowed by the Catch below, and the database
-                ' update still runs.
+                ' Any failure in this file step is caught below. The database update still runs, but
+                ' the save is then reported as incomplete.
                 lds_print.Tables(0).WriteXml(My.Application.Info.DirectoryPath & "\fixyprint.xml")
                 lds_print.Dispose()
+            Else
+                ' Neither the live file nor the template exists, so a receiving office cannot be stored.
+                lb_xml = (txt_uketuke.Text = "")
             End If
         Catch ex As Exception
-
+            lb_xml = False
         End Try
         ' The cool-type radios are hidden. When neither is checked, for example because the stored
         ' value was empty, "1" is written.
@@ -390,6 +394,10 @@ Public Class Frm_yprikihon
 
         ' On failure this returns before the snapshot, so closing still reports unsaved changes.
         If ParmExecute(ls_sql, ls_para, ls_params, True) = False Then
+            Return
+        End If
+        If lb_xml = False Then
+            MessageBox.Show("受付局を保存できませんでした。", "保存の確認", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return
         End If
 
