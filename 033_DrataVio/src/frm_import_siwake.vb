@@ -48,7 +48,7 @@ Public Class Frm_import_siwake
 
         Dim fbd As New FolderBrowserDialog
         fbd.Description = "フォルダーを指定してください"
-        If fbd.ShowDialog() = DialogResult.Cancel Then Exit Sub
+        If fbd.ShowDialog() = DialogResult.Cancel Then fbd.Dispose() : Exit Sub
         Me.txt_zip.Text = fbd.SelectedPath
         ' Checking rb_zip here clears txt_zipeasy through its handler; the path is set first
         ' because the handler never touches this box.
@@ -69,7 +69,7 @@ Public Class Frm_import_siwake
         ofd.Title = "ファイルを指定してください"
         ofd.DefaultExt = "TXT"
         ofd.Filter = "TXTファイル(*.TXT)|*.TXT|すべてのファイル(*.*)|*.*"
-        If ofd.ShowDialog() = DialogResult.Cancel Then Exit Sub
+        If ofd.ShowDialog() = DialogResult.Cancel Then ofd.Dispose() : Exit Sub
         Me.txt_zipeasy.Text = ofd.FileName
         ' Checking rb_zipeasy here clears txt_zip through its handler.
         Me.rb_zipeasy.Checked = True
@@ -135,6 +135,7 @@ Public Class Frm_import_siwake
         End If
 
         Me.Cursor = Cursors.WaitCursor
+        Dim stPath As StreamReader = Nothing
         Try
             Dim sql As String = ""
 
@@ -165,18 +166,10 @@ Public Class Frm_import_siwake
             ' Lets the status label repaint before the blocking truncate and read.
             Application.DoEvents()
 
-            '郵便番号対応仕分マスタを初期化
-            sql = "TRUNCATE TABLE Shiwake"
-            If MySqlDelete(sql, True) = False Then
-                Me.Cursor = Cursors.Default
-                Exit Sub
-            End If
-
             Me.lbl_SYORI.Text = "郵便番号対応仕分マスタを読み込んでいます"
             Me.Refresh()
             Application.DoEvents()
             Dim zipRecLength As Long = 50
-            Dim stPath As StreamReader
             If Me.rb_zip.Checked Then
                 ' Code page 932 is Shift_JIS; the length check below counts decoded characters,
                 ' not bytes.
@@ -227,6 +220,13 @@ Public Class Frm_import_siwake
             End While
             stPath.Dispose()
 
+            '郵便番号対応仕分マスタを初期化
+            sql = "TRUNCATE TABLE Shiwake"
+            If MySqlDelete(sql, True) = False Then
+                Me.Cursor = Cursors.Default
+                Exit Sub
+            End If
+
             'bulkinsert
             Using bulkCopy As New SqlBulkCopy(GetSQLCLIConnectionString)
                 With bulkCopy
@@ -258,12 +258,6 @@ Public Class Frm_import_siwake
                 Me.Refresh()
                 Application.DoEvents()
 
-                '行政コードマスタを初期化
-                sql = "TRUNCATE TABLE Daihyo_Shiwake"
-                If MySqlDelete(sql, True) = False Then
-                    Me.Cursor = Cursors.Default
-                    Exit Sub
-                End If
                 total_cnt = 1
                 Me.lbl_SYORI.Text = "行政コードマスタを読み込んでいます"
                 Me.Refresh()
@@ -306,6 +300,13 @@ Public Class Frm_import_siwake
                 End While
                 stPath.Dispose()
 
+                '行政コードマスタを初期化
+                sql = "TRUNCATE TABLE Daihyo_Shiwake"
+                If MySqlDelete(sql, True) = False Then
+                    Me.Cursor = Cursors.Default
+                    Exit Sub
+                End If
+
                 'bulkinsert
                 Using bulkCopy As New SqlBulkCopy(GetSQLCLIConnectionString)
                     With bulkCopy
@@ -325,6 +326,7 @@ Public Class Frm_import_siwake
             ' Finally still resets the cursor, but the form stays open so the user can retry.
             Exit Sub
         Finally
+            If stPath IsNot Nothing Then stPath.Dispose()
             Me.Cursor = Cursors.Default
         End Try
 
