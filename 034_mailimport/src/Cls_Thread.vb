@@ -55,22 +55,29 @@ Public Class Cls_Thread
             Return
         End If
         FlgChange(True)
-        'メール取込専用処理
-        Dim clsimp As New cls_mailimport(ClsGloval.gs_company)
-        ' Both imports run only when the importer reports no error on creation.
-        If clsimp.errflg = False Then
-            clsimp.auto = True
-            clsimp.ReciveMailFullAuto()
-            clsimp.AmazonImportFile()
-        End If
-        FlgChange(False)
+        Try
+            'メール取込専用処理
+            Dim clsimp As New cls_mailimport(ClsGloval.gs_company)
+            ' Both imports run only when the importer reports no error on creation.
+            If clsimp.errflg = False Then
+                clsimp.auto = True
+                clsimp.ReciveMailFullAuto()
+                clsimp.AmazonImportFile()
+            End If
+        Catch ex As Exception
+            ' An error in one run leaves later ticks free to run.
+        Finally
+            FlgChange(False)
+        End Try
     End Sub
 
 
     Protected Overridable Sub Dispose(disposing As Boolean)
         If Not Me.disposedValue Then
             If disposing Then
-
+                If tmr IsNot Nothing Then
+                    tmr.Dispose()
+                End If
             End If
 
         End If
