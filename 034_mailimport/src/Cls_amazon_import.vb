@@ -69,7 +69,7 @@ Public Class Cls_amazon_import
     ''' </summary>
     Public Function CreateTempData(ByVal filepath As String, ByVal con As OleDb.OleDbConnection, ByVal tx As OleDb.OleDbTransaction) As Boolean
         'TextFieldParserオブジェクトを作成する
-        Dim tfp As New Microsoft.VisualBasic.FileIO.TextFieldParser(
+        Using tfp As New Microsoft.VisualBasic.FileIO.TextFieldParser(
             filepath, System.Text.Encoding.GetEncoding(932))
 
         'フィールドが区切り文字形式であることを指定
@@ -127,6 +127,7 @@ Public Class Cls_amazon_import
             icount += 1
         End While
         Return True
+        End Using
 
     End Function
 
@@ -416,6 +417,8 @@ Public Class Cls_amazon_import
                     ' download_dt and file_name are recorded only after a successful download, so
                     ' a failed report is selected again next time.
                     If Not UpdDownloadDt(report_id, i_ken, filename, con, tx) = True Then
+                        getRequest.Report.Close()
+                        getRequest.Report.Dispose()
                         Return False
                     End If
                 End If
@@ -685,9 +688,12 @@ Public Class Cls_amazon_import
                         Acknowledged = reportInfo.Acknowledged
                     End If
 
+                    ' A report stored by an earlier run is not inserted again.
+                    Using cmd As New OleDb.OleDbCommand("SELECT COUNT(*) FROM amazon_report WHERE report_id = ?", con, tx)
+                        cmd.Parameters.AddWithValue("@report_id", report_id)
+                        If CInt(cmd.ExecuteScalar()) > 0 Then Continue For
+                    End Using
                     strSql = "INSERT INTO amazon_report ( report_id, Acknowledged, active_dt, imp_flg, toroku_dt, koshin_dt ) "
-                    ' Rows are inserted for every listed report without checking whether report_id
-                    ' already exists.
                     strSql &= "VALUES ( '" & report_id.Replace("'", "''") & "', '" & Acknowledged & "', '" & available_dt & "', '0', '"
                     strSql &= syori_dt & "', '" & syori_dt & "' )"
                     If Not MySqlInsertTransaction(strSql, con, tx, True) = True Then
@@ -748,6 +754,11 @@ Public Class Cls_amazon_import
                         Acknowledged = reportInfo.Acknowledged
                     End If
 
+                    ' A report stored by an earlier run is not inserted again.
+                    Using cmd As New OleDb.OleDbCommand("SELECT COUNT(*) FROM amazon_report WHERE report_id = ?", con, tx)
+                        cmd.Parameters.AddWithValue("@report_id", report_id)
+                        If CInt(cmd.ExecuteScalar()) > 0 Then Continue For
+                    End Using
                     strSql = "INSERT INTO amazon_report ( report_id, Acknowledged, active_dt, imp_flg, toroku_dt, koshin_dt ) "
                     strSql &= "VALUES ( '" & report_id.Replace("'", "''") & "', '" & Acknowledged & "', '" & available_dt & "', '0', '"
                     strSql &= syori_dt & "', '" & syori_dt & "' )"
