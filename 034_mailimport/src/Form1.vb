@@ -25,6 +25,7 @@ Public Class Form1
         ' If the lookup fails, gs_inidenpyo stays unset, but the form still opens.
         If clsc.SearchKey(ClsGloval.gs_company) = False Then
             MessageBox.Show("初期値の取得に失敗しました")
+            clsc.Dispose()
             Return
         End If
         ClsGloval.gs_inidenpyo = clsc.ini_dentype
