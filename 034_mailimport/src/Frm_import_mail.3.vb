@@ -440,23 +440,22 @@ Partial Public Class Frm_import_mail
                                 fps_import_Sheet1.Cells(row, 1).Value = ""
                                 fps_import_Sheet1.Cells(row, 1).Locked = True
 
-                                ' The product code row is expected three rows up, at syohin_cd =
-                                ' syohin_amount - 3. The multiplier below comes from column 2 of
-                                ' the row directly above this one.
-                                If CBool(fps_import_Sheet1.Cells(row - 3, column).Value) Then
+                                ' The product code is read from the syohin_cd row. The multiplier
+                                ' below comes from column 2 of the syohin_su row.
+                                If CBool(fps_import_Sheet1.Cells(ht("syohin_cd"), column).Value) Then
                                     Dim shohin_tmp As String = ""
-                                    shohin_tmp = BlankCheckValue(fps_import_Sheet1.Cells(row - 3, 2).Value, TypeS.Str).ToString
+                                    shohin_tmp = BlankCheckValue(fps_import_Sheet1.Cells(ht("syohin_cd"), 2).Value, TypeS.Str).ToString
                                     If Not shohin_tmp = "" Then
                                         Dim i As Integer = SyohinList.IndexOf(shohin_tmp)
                                         If i > 0 Then
                                             Try
                                                 ' The list price is multiplied by the value in
-                                                ' column 2 of the row above. Example: a price of 500
+                                                ' column 2 of the syohin_su row. Example: a price of 500
                                                 ' and 3 in that cell gives 1500.
-                                                fps_import_Sheet1.Cells(row, 2).Value = SyohinTanka.Item(i) * fps_import_Sheet1.Cells(row - 1, 2).Value
+                                                fps_import_Sheet1.Cells(row, 2).Value = SyohinTanka.Item(i) * fps_import_Sheet1.Cells(ht("syohin_su"), 2).Value
                                             Catch ex As Exception
                                                 ' If the multiplication throws, for example on
-                                                ' non-numeric text in the row above, the plain list
+                                                ' non-numeric text in the syohin_su row, the plain list
                                                 ' price is written instead. An exception from this
                                                 ' line itself is not caught.
                                                 fps_import_Sheet1.Cells(row, 2).Value = SyohinTanka.Item(i)
