@@ -99,7 +99,7 @@ Partial Public Class Frm_import_mail
     End Sub
     Private Function ue_check_cust(ByVal no As String, ByVal row As Long) As Boolean
         Dim cust As New cls.Cls_customer
-        If cust.SearchKeyCustomer(CType(no, Long), ClsGloval.gs_company, Nothing, Nothing) = False Then
+        If Not IsNumeric(no) OrElse cust.SearchKeyCustomer(CType(no, Long), ClsGloval.gs_company, Nothing, Nothing) = False Then
             ' If the customer is not found, the detail rows are cleared so no stale customer data
             ' stays under the new code.
             Select Case row
