@@ -32,7 +32,7 @@ Partial Public Class Frm_import_mail
 
         Try
             ' The file is read as code page 932 (Shift_JIS).
-            Dim MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(FilePaht, System.Text.Encoding.GetEncoding(932))
+            Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(FilePaht, System.Text.Encoding.GetEncoding(932))
             MyReader.TextFieldType = Microsoft.VisualBasic.FileIO.FieldType.Delimited
             MyReader.Delimiters = New String() {vbTab}
             ' Whitespace is kept, so a header with stray spaces falls to Case Else and is offered
@@ -115,6 +115,7 @@ Partial Public Class Frm_import_mail
                 Exit While
 
             End While
+            End Using
 
             '項目名コンボボックス取得
             Dim item As FarPoint.Win.Spread.CellType.ComboBoxCellType = New FarPoint.Win.Spread.CellType.ComboBoxCellType
