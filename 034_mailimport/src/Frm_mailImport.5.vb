@@ -689,6 +689,11 @@ Partial Public Class Frm_mailImport
                 End Using
             End Using
         Catch ex As Exception
+            If dbConn.State = ConnectionState.Open Then
+                dbConn.Close()
+            End If
+            fp_list.ResumeLayout(True)
+            Me.Cursor = Cursors.Default
             MessageBox.Show(ex.Message)
             Exit Sub
         End Try
