@@ -36,6 +36,7 @@ Partial Public Class Frm_mailImport
         ' With no company record the sender fields could not be filled, so the whole row is
         ' skipped.
         If Not clsCompany.SearchKey(ClsGloval.gs_company) Then
+            clsCompany.Dispose()
             Exit Sub
         End If
         Try
