@@ -131,8 +131,9 @@ Public Class Frm_mailcheck
 
             If Not cmn.modMSSSql.MySqlUpdate(sSQL, True) Then
                 MessageBox.Show("更新に失敗しました。")
+            Else
+                MessageBox.Show("注文データ作成に成功しました。")
             End If
-            MessageBox.Show("注文データ作成に成功しました。")
         ElseIf retStr = "NG" Then
             MessageBox.Show("注文データ作成に失敗しました。")
             MessageBox.Show(errMsg, errSubject, MessageBoxButtons.OK, MessageBoxIcon.Error)
