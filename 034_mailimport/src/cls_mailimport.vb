@@ -135,6 +135,7 @@ Public Class cls_mailimport
             Return False
         End If
 
+        Dim Progressbar1 As progressform = Nothing
         Try
             Dim SQLConnection1 As New OleDb.OleDbConnection
             If MSSSqlConnect(SQLConnection1, True) Then
@@ -161,7 +162,9 @@ Public Class cls_mailimport
                     End Using
                 End Using
             Catch ex As Exception
+                errflg = True
                 errmessage = "UIDの重複読み出しのデータ読み取り:" & ex.Message
+                Return False
             Finally
                 If SQLConnection1.State = ConnectionState.Open Then SQLConnection1.Close()
             End Try
@@ -190,7 +193,7 @@ Public Class cls_mailimport
             errmessage = "コレクションから配列へ変換開始"
             Dim mails() As DRADETEC.Net.MailData = DirectCast(UIDCol.ToArray(GetType(DRADETEC.Net.MailData)), DRADETEC.Net.MailData())
 
-            Dim Progressbar1 As New progressform
+            Progressbar1 = New progressform
             Progressbar1.Pgbar.Maximum = pop.MailDatas.Length
             Progressbar1.Pgbar.Minimum = 0
             Progressbar1.Is_syori = "データを更新中..."
@@ -233,6 +236,7 @@ Public Class cls_mailimport
                     Dim Header_from As String = BlankCheckValue(headerreader.HeaderCollection.Item("From"), TypeS.Str)
 
                     Dim flg As String = "1"
+                    Dim imp_check As String = ""
 
                     Dim ck_flg As Boolean = True
                     Dim retpluginName As String = ""
@@ -259,7 +263,8 @@ Public Class cls_mailimport
 
                         '取り込み済みメールチェック
                         errmessage = "取り込み済みメールチェック開始"
-                        If ImprotMailCheck(mail.UID, flg) = "NON" Then
+                        imp_check = ImprotMailCheck(mail.UID, flg)
+                        If imp_check = "NON" Then
                             'mail.ReadHeader()以降を実施していなかったために本文などを再取得していなく
                             'エラーとなっていた
                             If mail.ReadBody() = False Then
@@ -332,7 +337,7 @@ Public Class cls_mailimport
                     End If
 
                     errmessage = "UID保存開始"
-                    Call ReadDataInsert(mail.UID)
+                    If imp_check <> "NG" Then Call ReadDataInsert(mail.UID)
                 End If
                 Progressbar1.Pgbar.Value = idx
                 If idx Mod 20 = 0 Then
@@ -347,6 +352,10 @@ Public Class cls_mailimport
         Catch ex As Exception
             If pop.Connected Then
                 pop.Close()
+            End If
+            If Progressbar1 IsNot Nothing AndAlso Not Progressbar1.IsDisposed Then
+                Progressbar1.Close()
+                Progressbar1.Dispose()
             End If
             MessageBox.Show("原因箇所:" & errmessage & vbCrLf & "メール受信に失敗しました。" &
                             ex.Message, "ReciveMailFullAuto")
@@ -593,7 +602,9 @@ Public Class cls_mailimport
                     MessageBox.Show("予期しないエラーが発生しました。" & ex.Message, p.Name)
                     errflg = True
                     errmessage = "【" & p.Name & "】予期しないエラーが発生しました。" & vbCrLf & ex.Message
-                    Return False
+                    errmsg = "予期しないエラーが発生しました。" & vbCrLf & ex.Message
+                    pluginName = p.Name
+                    Return "NG"
                 End Try
             Next
         Catch ex As Exception
@@ -960,6 +971,7 @@ Public Class cls_mailimport
                 Try
                     SendTime.Add(Convert.ToDateTime(mailSendtime).ToString("yyyy/MM/dd HH:mm:ss"))
                 Catch ex As Exception
+                    SendTime.Add(DateTime.Today)
                 End Try
                 If SaveMailData(True, reterrmsg, pluginName, "1") = False Then
                     Return False
