@@ -482,6 +482,7 @@ Partial Public Class Frm_import_mail
 
         'キャンセルされたときは処理を抜ける
         If dr = System.Windows.Forms.DialogResult.Cancel Then
+            ofd.Dispose()
             Exit Sub
         End If
 
