@@ -63,6 +63,10 @@ Public Class Frm_cust
                            "保存しますか？", "保存の確認", MessageBoxButtons.YesNo, MessageBoxIcon.None, MessageBoxDefaultButton.Button2)
             If sc = Windows.Forms.DialogResult.Yes Then
                 ue_update()
+                If mod_flg Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         End If
 
@@ -818,6 +822,7 @@ Public Class Frm_cust
         ' ShowDialog blocks until the child form closes. The child links its saved entries in its
         ' FormClosing, so the requery afterwards shows them.
         Frm.ShowDialog()
+        Frm.Dispose()
         Me.Uct_cust_todoke1.ue_query(il_custid)
     End Sub
 
@@ -830,6 +835,7 @@ Public Class Frm_cust
         Frm.RowStatus = EnumRowStatus.NewRow
 
         Frm.ShowDialog()
+        Frm.Dispose()
         Me.Uct_cust_todoke1.ue_query(il_custid)
     End Sub
 
@@ -925,6 +931,7 @@ Public Class Frm_cust
         Frm.RowStatus = EnumRowStatus.NewRow
 
         Frm.ShowDialog()
+        Frm.Dispose()
         Me.Uct_cust_kazoku1.ue_query(il_custid)
     End Sub
 
@@ -940,6 +947,7 @@ Public Class Frm_cust
         Frm.RowStatus = EnumRowStatus.ModifyRow
 
         Frm.ShowDialog()
+        Frm.Dispose()
         Me.Uct_cust_kazoku1.ue_query(il_custid)
     End Sub
 
