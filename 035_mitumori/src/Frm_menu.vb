@@ -6,6 +6,7 @@ Imports cls
 Public Class Frm_menu
     Private ListCompany As New List(Of String)
     Private F2 As cmn.progressform
+    Private SqlErrorFlg As Boolean
 
     Private Sub Frm_menu_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.WindowState = FormWindowState.Maximized
@@ -74,6 +75,7 @@ Public Class Frm_menu
     Private Sub cbo_company_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbo_company.SelectedIndexChanged
         ' The combo index is used directly as an index into ListCompany, so both must be kept in
         ' step.
+        If cbo_company.SelectedIndex < 0 Then Exit Sub
         ClsGloval.gs_company = ListCompany(cbo_company.SelectedIndex)
         Dim cls As New Cls_company
         ' If the company record is not found, the previous settings stay in ClsGloval.
@@ -309,7 +311,12 @@ Public Class Frm_menu
             F2.Show()
             F2.Refresh()
             Application.DoEvents()
+            SqlErrorFlg = False
             sqlInsert.ExecuteNonQuery()
+            If SqlErrorFlg Then
+                BackupNow = False
+                Exit Function
+            End If
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -338,6 +345,7 @@ Public Class Frm_menu
                 End If
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
+                SqlErrorFlg = True
             End Try
         Next
         Dim parcent As Integer
@@ -511,7 +519,12 @@ Public Class Frm_menu
             F2.Show()
             F2.Refresh()
             Application.DoEvents()
+            SqlErrorFlg = False
             sqlInsert.ExecuteNonQuery()
+            If SqlErrorFlg Then
+                RestoreNow = False
+                Exit Function
+            End If
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
