@@ -9,6 +9,7 @@ Public Class Frm_menu2
     'IDList
     Private ListCompany As New System.Collections.Generic.List(Of String)
     Private F2 As progressform
+    Private SqlErrorOccurred As Boolean
 
     ''' <summary>
     ''' Order matters: the license is checked, then the menu pages are shown or hidden, then the
@@ -311,7 +312,12 @@ Public Class Frm_menu2
             F2.Refresh()
             Application.DoEvents()
 
+            SqlErrorOccurred = False
             Call SQLCommand.ExecuteNonQuery()
+            If SqlErrorOccurred Then
+                BackupNow = False
+                Return False
+            End If
 
 
         Catch ex As Exception
@@ -337,6 +343,7 @@ Public Class Frm_menu2
         For Each lError As SqlError In e.Errors
             Try
                 If lError.Class > 10 Then
+                    SqlErrorOccurred = True
                     ' With this flag off, later errors come back as exceptions from
                     ' ExecuteNonQuery instead of through this handler.
                     conn.FireInfoMessageEventOnUserErrors = False
@@ -511,7 +518,12 @@ Public Class Frm_menu2
             F2.Refresh()
             Application.DoEvents()
             'RESTORE実行
+            SqlErrorOccurred = False
             Call SQLCommand.ExecuteNonQuery()
+            If SqlErrorOccurred Then
+                RestoreNow = False
+                Return False
+            End If
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
