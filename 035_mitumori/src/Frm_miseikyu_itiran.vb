@@ -29,7 +29,7 @@ Public Class Frm_miseikyu_itiran
         ' Union_no 1 marks order rows and 2 marks per-customer subtotal rows. The loop below
         ' relies on this value to tell them apart.
         ls_sql = "SELECT 1 union_no, t_jutyu_h.jutyu_no, t_jutyu_h.jutyu_reg_dt, t_jutyu_h.Customer_id, Customer.Customer_name, " & vbCrLf
-        ls_sql = ls_sql & "t_jutyu_h.kenmei, t_jutyu_h.seikyu_yotei_dt, sum(t_jutyu_d.amount + t_jutyu_h.tax) kingaku " & vbCrLf
+        ls_sql = ls_sql & "t_jutyu_h.kenmei, t_jutyu_h.seikyu_yotei_dt, sum(t_jutyu_d.amount) + max(t_jutyu_h.tax) kingaku " & vbCrLf
         ls_sql = ls_sql & "FROM t_jutyu_h LEFT OUTER JOIN Customer ON t_jutyu_h.company_cd = Customer.company_cd and " & vbCrLf
         ls_sql = ls_sql & "t_jutyu_h.Customer_id = Customer.Customer_id, t_jutyu_d " & vbCrLf
         ls_sql = ls_sql & "WHERE ( t_jutyu_h.company_cd = t_jutyu_d.company_cd ) and " & vbCrLf
@@ -40,8 +40,9 @@ Public Class Frm_miseikyu_itiran
         ls_sql = ls_sql & "GROUP BY t_jutyu_h.jutyu_no, t_jutyu_h.jutyu_reg_dt, t_jutyu_h.Customer_id, Customer.Customer_name, " & vbCrLf
         ls_sql = ls_sql & "t_jutyu_h.kenmei, t_jutyu_h.seikyu_yotei_dt " & vbCrLf
         ls_sql = ls_sql & "UNION ALL " & vbCrLf
-        ls_sql = ls_sql & "SELECT 2, NULL, NULL, t_jutyu_h.Customer_id, '小計', " & vbCrLf
-        ls_sql = ls_sql & "'', NULL, sum(t_jutyu_d.amount+t_jutyu_h.tax) " & vbCrLf
+        ls_sql = ls_sql & "SELECT 2, NULL, NULL, x.Customer_id, '小計', " & vbCrLf
+        ls_sql = ls_sql & "'', NULL, sum(x.kingaku) " & vbCrLf
+        ls_sql = ls_sql & "FROM (SELECT t_jutyu_h.Customer_id, sum(t_jutyu_d.amount) + max(t_jutyu_h.tax) kingaku " & vbCrLf
         ls_sql = ls_sql & "FROM t_jutyu_h LEFT OUTER JOIN Customer ON t_jutyu_h.company_cd = Customer.company_cd and " & vbCrLf
         ls_sql = ls_sql & "t_jutyu_h.Customer_id = Customer.Customer_id, t_jutyu_d " & vbCrLf
         ls_sql = ls_sql & "WHERE ( t_jutyu_h.company_cd = t_jutyu_d.company_cd ) and " & vbCrLf
@@ -49,7 +50,8 @@ Public Class Frm_miseikyu_itiran
         ls_sql = ls_sql & "( t_jutyu_h.jutyu_reg_dt = t_jutyu_d.jutyu_reg_dt ) and " & vbCrLf
         ls_sql = ls_sql & "( t_jutyu_h.company_cd = ? ) and " & vbCrLf
         ls_sql = ls_sql & "( t_jutyu_h.seikyu_print_flg = '0' ) " & vbCrLf
-        ls_sql = ls_sql & "GROUP BY t_jutyu_h.Customer_id, Customer.Customer_name " & vbCrLf
+        ls_sql = ls_sql & "GROUP BY t_jutyu_h.jutyu_no, t_jutyu_h.jutyu_reg_dt, t_jutyu_h.Customer_id, Customer.Customer_name) x " & vbCrLf
+        ls_sql = ls_sql & "GROUP BY x.Customer_id " & vbCrLf
         ' Sorting by Customer_id, then union_no, puts each customer's subtotal row directly after
         ' that customer's orders. The row-span and running-total logic depend on this order.
         ls_sql = ls_sql & "ORDER BY 4, 1, 2, 3"
@@ -66,6 +68,7 @@ Public Class Frm_miseikyu_itiran
         'カーソルを待機にする
         Me.Cursor = Cursors.WaitCursor
 
+        Try
         Using cmd As New OleDb.OleDbCommand()
             cmd.Connection = dCn
             dCn.Open()
@@ -155,12 +158,15 @@ Public Class Frm_miseikyu_itiran
                 End If
             End Using
         End Using
+        Finally
         '後始末
         If dCn.State = ConnectionState.Open Then
             dCn.Close()
         End If
 
+        dCn.Dispose()
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub cb_search_Click(sender As Object, e As EventArgs)
