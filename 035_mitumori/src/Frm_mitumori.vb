@@ -62,12 +62,14 @@ Public Class Frm_mitumori : Implements If_plugin
     ' フォームクロージングイベント
     '---------------------------------------------------------------------------------------------------
     Private Sub Frm_mitumori_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' CheckEdit returns False when a header value differs from the snapshot. The form closes
-        ' whatever the save returns, since Cancel is never set here.
+        ' CheckEdit returns False when a header value differs from the snapshot. The form stays
+        ' open when the save is attempted and fails.
         If CheckEdit(Panel2) = False Or ib_modflg = True Then
             Dim msres As DialogResult = MessageBox.Show("表示されているデータには変更が加えられています。保存しますか？", "保存の確認", MessageBoxButtons.YesNo, MessageBoxIcon.None, MessageBoxDefaultButton.Button2)
             If msres = System.Windows.Forms.DialogResult.Yes Then
-                ue_update()
+                If ue_update() = False Then
+                    e.Cancel = True
+                End If
             End If
         End If
     End Sub
@@ -270,10 +272,13 @@ Public Class Frm_mitumori : Implements If_plugin
         Dim ll_rownum As Integer
         ll_rownum = fps_list.ActiveRowIndex
         ' With no active row or the first row active, the new row goes to the top. Otherwise it is
-        ' inserted above the active row.
+        ' inserted above the active row, or above the subtotal row when a total row is active.
         If ll_rownum > 0 Then
         Else
             ll_rownum = 0
+        End If
+        If ll_rownum > fps_list.RowCount - 3 Then
+            ll_rownum = fps_list.RowCount - 3
         End If
         Call fps_list.AddRows(ll_rownum, 1)
         fps_list.Cells(ll_rownum, 5).Value = 0
@@ -434,6 +439,7 @@ Public Class Frm_mitumori : Implements If_plugin
         searchfrm.ShowDialog()
 
         If searchfrm.DialogResult <> Windows.Forms.DialogResult.OK Then
+            searchfrm.Dispose()
             Exit Sub
         End If
 
@@ -585,7 +591,8 @@ Public Class Frm_mitumori : Implements If_plugin
             GcBalloonTip1.Show(lbl_cust_name, CType(4, TipPosition))
         End If
 
-        ib_modflg = False 'INSERT/UPDATE判断FLG OFF
+        ' A copy stays flagged as modified so that its rows are stored on the next save.
+        ib_modflg = copyflg 'INSERT/UPDATE判断FLG（コピー時のみON）
         Call CheckOrginal(Panel2) '初期値確保
         dtp_sakusei_dt.Select()
     End Sub
@@ -647,6 +654,8 @@ Public Class Frm_mitumori : Implements If_plugin
                 ' The new number is drawn over the same connection and transaction as the inserts
                 ' that follow.
                 If f_get_denno("mi", "mi", "見積番号", il_denno, ClsGloval.gs_company, "2", con, tra) = False Then
+                    tra.Rollback()
+                    Me.Cursor = Cursors.Default
                     Return False
                 End If
 
@@ -777,6 +786,12 @@ Public Class Frm_mitumori : Implements If_plugin
             '明細行の新規行番号の最大値を取得する
             Dim maxlen As Integer
             If GetMaxRow(maxlen) = False Then
+                tra.Rollback()
+                Me.Cursor = Cursors.Default
+                If lbl_mitumori_no.Text = "" Then
+                    il_denno = 0
+                    idt_regdt = Nothing
+                End If
                 MessageBox.Show("行番号の最大値の取得に失敗しました。")
                 Return False
             End If
@@ -1307,6 +1322,7 @@ Public Class Frm_mitumori : Implements If_plugin
                                 Dim ls_code = Me.originalval
                                 MessageBox.Show("入力された商品は登録されていません。")
                                 fps_list.Cells(sp.ActiveRowIndex, 1).Value = ls_code
+                                syohincls.Dispose()
                                 Exit Sub
                             End If
                             syohincls.Dispose()
@@ -1895,7 +1911,8 @@ Public Class Frm_mitumori : Implements If_plugin
         Dim childfrm As New Frm_cust '変更後メニュー起動
         childfrm.SetValue(ClsGloval)
         ' The code is cleared first, so closing the dialog without registering a customer leaves
-        ' it empty and the step below is skipped.
+        ' it empty; the previous code is then restored and the step below is skipped.
+        Dim ls_prev_cd As String = lbl_cust_cd.Text
         lbl_cust_cd.Text = ""
         childfrm.RowStatus = EnumRowStatus.NewRow
         childfrm.ParentFrm = EnumParentFrm.Customer
@@ -1903,6 +1920,7 @@ Public Class Frm_mitumori : Implements If_plugin
         AddHandler childfrm.Add_After_Customer, AddressOf AddcustomerIrai
         childfrm.ShowDialog()
         If lbl_cust_cd.Text = "" Then
+            lbl_cust_cd.Text = ls_prev_cd
             Exit Sub
         End If
         Select_Customer(lbl_cust_cd.Text, lbl_cust_name.Text, "")
