@@ -136,6 +136,7 @@ Public Class Frm_search_mitumori_meisai
 
         Cursor = Cursors.WaitCursor
 
+        Try
         Using cmd As New OleDbCommand
 
             '
@@ -204,9 +205,12 @@ Public Class Frm_search_mitumori_meisai
             End Using
         End Using
 
+        Finally
         If cn.State = ConnectionState.Open Then cn.Close()
+        cn.Dispose()
 
         Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub cb_search_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_search.ButtonClick
@@ -251,6 +255,8 @@ Public Class Frm_search_mitumori_meisai
         '
         AddHandler frm.Select_Customer, AddressOf Select_Customer
         frm.ShowDialog()
+        RemoveHandler frm.Select_Customer, AddressOf Select_Customer
+        frm.Dispose()
     End Sub
 
     Private Sub Select_Customer(ByVal id As String, ByVal name As String, ByVal add1 As String)
