@@ -45,12 +45,13 @@ Public Class Frm_syohin
     ' 
     '*********************************************************
     Private Sub Frm_syohin_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Choosing No discards the edits. The form closes either way.
+        ' Choosing No discards the edits. A failed save keeps the form open.
         If mod_flg = True Then
             Dim ans As DialogResult = MessageBox.Show("表示されているデータには変更が加えられています。保存しますか？", "保存の確認", MessageBoxButtons.YesNo, _
                                                        MessageBoxIcon.None, MessageBoxDefaultButton.Button2)
             If ans = Windows.Forms.DialogResult.Yes Then
                 ue_update()
+                If mod_flg = True Then e.Cancel = True
             End If
         End If
     End Sub
@@ -214,6 +215,7 @@ Public Class Frm_syohin
                                                        MessageBoxIcon.None, MessageBoxDefaultButton.Button2)
             If ans = Windows.Forms.DialogResult.Yes Then
                 Call ue_update()
+                If mod_flg = True Then Return
             End If
         End If
 
@@ -272,6 +274,7 @@ Public Class Frm_syohin
             Return
         End If
 
+        Try
         Using com As OleDbCommand = New OleDbCommand()
             com.Connection = con
             con.Open()
@@ -366,10 +369,12 @@ Public Class Frm_syohin
                 End If
             End Using
         End Using
+        Finally
         If con.State = ConnectionState.Open Then
             con.Close()
         End If
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     '更新
@@ -512,6 +517,7 @@ Public Class Frm_syohin
                 ' After a successful insert the row gets its DB code, so it is treated as stored
                 ' from now on, for example by ue_detail_delete.
                 fps_list.Cells(i, 13).Value = code2
+                fps_list.Cells(i, 0).Locked = True
             ElseIf fps_list.Cells(i, 14).Value = 1 Then
                 ' The update leaves toroku_dt and company_cd as they are.
                 sql = " Update m_syohin Set syohin_name = ?, hinsyu_cd = ?, tanka = ?, juryo = ?, "
