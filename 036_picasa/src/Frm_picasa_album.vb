@@ -32,6 +32,7 @@ Public Class Frm_picasa_album
     ''' Asynchronous operations whose progress and completion this form still accepts.
     ''' </summary>
     Private states As New List(Of UserState)
+    Private uploadStreams As New Dictionary(Of UserState, Stream)
 
     Private photoFeed As PicasaFeed
     Private AlbumEntryList As New List(Of PicasaEntry)
@@ -92,7 +93,7 @@ Public Class Frm_picasa_album
         ' Handles getting the authorization code from the user
         If Date.Now >= Convert.ToDateTime(My.Settings.oauthtime).AddMinutes(30) Then
             Dim url As String = OAuthUtil.CreateOAuth2AuthorizationUrl(parameters)
-            Dim brows As New FrmBrowser
+            Using brows As New FrmBrowser
             brows.url = url
             brows.googleuser = user
             brows.googlepass = pass
@@ -106,7 +107,7 @@ Public Class Frm_picasa_album
             code = brows.code
             parameters.AccessCode = code
             OAuthUtil.GetAccessToken(parameters)
-            brows.Dispose()
+            End Using
         End If
         Try
             Dim requestFactory As New GOAuth2RequestFactory("apps", applicationName, parameters)
@@ -180,6 +181,7 @@ Public Class Frm_picasa_album
             Else
                 ' The selected album is beyond the short list, so the full list is rebuilt.
                 CreateCombo(True)
+                Exit Sub
             End If
         Catch ex As Exception
             AlbumList.SelectedIndex = 0
@@ -250,6 +252,11 @@ Public Class Frm_picasa_album
             Exit Sub
         End If
         states.Remove(state)
+        Dim uploadStream As Stream = Nothing
+        If uploadStreams.TryGetValue(state, uploadStream) Then
+            uploadStreams.Remove(state)
+            uploadStream.Close()
+        End If
 
         If (e.Error Is Nothing) AndAlso Not e.Cancelled Then
             ' Backup queries fill the list the same way as normal queries.
@@ -287,6 +294,8 @@ Public Class Frm_picasa_album
                 Me.fp_list.Select()
                 Me.fp_list.ResumeLayout(True)
             End If
+        ElseIf Not e.Error Is Nothing Then
+            MessageBox.Show(e.Error.Message)
         End If
         progressBar.Value = 0
 
@@ -521,9 +530,9 @@ Public Class Frm_picasa_album
                 ' asynchronous and photoFeed may not be updated yet.
                 postUrl = New Uri(entry.FeedUri)
             Else
-                ' photoFeed is the feed from the last completed album query, so that query must
-                ' finish before uploading to an existing album.
-                postUrl = New Uri(photoFeed.Post)
+                ' The post URL comes from the selected album entry, because its asynchronous
+                ' query may not have finished yet.
+                postUrl = New Uri(AlbumEntryList(AlbumList.SelectedIndex).FeedUri)
             End If
 
             Dim filename As String
@@ -564,6 +573,7 @@ Public Class Frm_picasa_album
                 ' The state is registered before InsertAsync starts, so that OnDone and OnProgress
                 ' accept this upload.
                 states.Add(state)
+                uploadStreams.Add(state, fs)
 
                 photo.MediaSource = New MediaFileSource(fs, filename, "image/jpeg")
 
