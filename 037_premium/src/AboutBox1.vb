@@ -94,6 +94,10 @@ Public NotInheritable Class AboutBox1
         Me.Close()
     End Sub
 
+    Private Sub AboutBox1_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler My.Computer.Network.NetworkAvailabilityChanged, AddressOf Me.Network_NetworkAvailabilityChanged
+    End Sub
+
 
     Dim WithEvents printDocument1 As New System.Drawing.Printing.PrintDocument()
     Private memoryImage As Bitmap
@@ -160,11 +164,13 @@ Public NotInheritable Class AboutBox1
             Try
                 ' The SP value is converted to String on assignment, so a value of 1 gives " .Net
                 ' Framework 2.0 SP1". A key without an SP value gives "SP0", while an absent key
-                ' gives Nothing and the initial-install text.
+                ' gives Nothing and the not-installed text.
                 version = _
                   My.Computer.Registry.GetValue _
                   ("HKEY_LOCAL_MACHINE" & "\SOFTWARE\Microsoft\NET Framework Setup\NDP\v2.0.50727", "SP", "0")
-                If version Is Nothing Then
+                If keyname Is Nothing Then
+                    TextBoxDescription.Text = TextBoxDescription.Text & vbCrLf & ".Net Framework 2.0は、インストールされていません。"
+                ElseIf version Is Nothing Then
                     TextBoxDescription.Text = TextBoxDescription.Text & vbCrLf & " .Net Framework 2.0は、初期インストール状態です。"
                 Else
                     TextBoxDescription.Text = TextBoxDescription.Text & vbCrLf & " .Net Framework 2.0 SP" & version
@@ -186,7 +192,9 @@ Public NotInheritable Class AboutBox1
             Try
                 version = My.Computer.Registry.GetValue _
                   ("HKEY_LOCAL_MACHINE" & "\SOFTWARE\Microsoft\NET Framework Setup\NDP\v2.0.50727\1041", "SP", "0")
-                If version Is Nothing Then
+                If keyname Is Nothing Then
+                    TextBoxDescription.Text = TextBoxDescription.Text & vbCrLf & ".Net Framework 2.0 LanguagePackは、インストールされていません。"
+                ElseIf version Is Nothing Then
                     TextBoxDescription.Text = TextBoxDescription.Text & vbCrLf & ".Net Framework 2.0 LanguagePackは、初期インストール状態です。"
                 Else
                     TextBoxDescription.Text = TextBoxDescription.Text & vbCrLf & " .Net Framework 2.0 LanguagePack SP" & version
@@ -209,7 +217,9 @@ Public NotInheritable Class AboutBox1
                 version = _
                   My.Computer.Registry.GetValue _
                   ("HKEY_LOCAL_MACHINE" & "\SOFTWARE\Microsoft\NET Framework Setup\NDP\v3.0", "SP", "0")
-                If version Is Nothing Then
+                If keyname Is Nothing Then
+                    TextBoxDescription.Text = TextBoxDescription.Text & vbCrLf & ".Net Framework 3.0は、インストールされていません。"
+                ElseIf version Is Nothing Then
                     TextBoxDescription.Text = TextBoxDescription.Text & vbCrLf & " .Net Framework 3.0は、初期インストール状態です。"
                 Else
                     TextBoxDescription.Text = TextBoxDescription.Text & vbCrLf & " .Net Framework 3.0 SP" & version
@@ -230,7 +240,9 @@ Public NotInheritable Class AboutBox1
             Try
                 version = My.Computer.Registry.GetValue _
                   ("HKEY_LOCAL_MACHINE" & "\SOFTWARE\Microsoft\NET Framework Setup\NDP\v3.0\1041", "SP", "0")
-                If version Is Nothing Then
+                If keyname Is Nothing Then
+                    TextBoxDescription.Text = TextBoxDescription.Text & vbCrLf & " .Net Framework 3.0 LanguagePackは、インストールされていません。"
+                ElseIf version Is Nothing Then
                     TextBoxDescription.Text = TextBoxDescription.Text & vbCrLf & " .Net Framework 3.0 LanguagePackは、初期インストール状態です。"
                 Else
                     TextBoxDescription.Text = TextBoxDescription.Text & vbCrLf & " .Net Framework 3.0 LanguagePack SP" & version
@@ -254,7 +266,9 @@ Public NotInheritable Class AboutBox1
                 version = _
                   My.Computer.Registry.GetValue _
                   ("HKEY_LOCAL_MACHINE" & "\SOFTWARE\Microsoft\NET Framework Setup\NDP\v3.5", "SP", "0")
-                If version Is Nothing Then
+                If keyname Is Nothing Then
+                    TextBoxDescription.Text = TextBoxDescription.Text & vbCrLf & ".Net Framework 3.5は、インストールされていません。"
+                ElseIf version Is Nothing Then
                     TextBoxDescription.Text = TextBoxDescription.Text & vbCrLf & " .Net Framework 3.5は、初期インストール状態です。"
                 Else
                     TextBoxDescription.Text = TextBoxDescription.Text & vbCrLf & " .Net Framework 3.5 SP" & version
@@ -274,7 +288,9 @@ Public NotInheritable Class AboutBox1
             Try
                 version = My.Computer.Registry.GetValue _
                   ("HKEY_LOCAL_MACHINE" & "\SOFTWARE\Microsoft\NET Framework Setup\NDP\v3.5\1041", "SP", "0")
-                If version Is Nothing Then
+                If keyname Is Nothing Then
+                    TextBoxDescription.Text = TextBoxDescription.Text & vbCrLf & ".Net Framework 3.5 LanguagePackは、インストールされていません。"
+                ElseIf version Is Nothing Then
                     TextBoxDescription.Text = TextBoxDescription.Text & vbCrLf & ".Net Framework 3.5 LanguagePackは、初期インストール状態です。"
                 Else
                     TextBoxDescription.Text = TextBoxDescription.Text & vbCrLf & " .Net Framework 3.5 LanguagePack SP" & version
