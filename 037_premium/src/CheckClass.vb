@@ -19,7 +19,7 @@ Public Class CheckClass
         Next
         If bFlg = False Then
             Dim Status As New CheckClass2
-            Status.Check = DateTime.Now.ToString("yyyyMMddhhmmss")
+            Status.Check = DateTime.Now.ToString("yyyyMMddHHmmss")
             Status.Message = Date.Today.ToString("yyyyMMdd")
             ClassList.Add(Status)
         End If
