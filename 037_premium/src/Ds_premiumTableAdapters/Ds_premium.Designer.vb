@@ -148,8 +148,8 @@ Namespace Ds_premiumTableAdapters
             Me._commandCollection = New Global.System.Data.SqlClient.SqlCommand(0) {}
             Me._commandCollection(0) = New Global.System.Data.SqlClient.SqlCommand()
             Me._commandCollection(0).Connection = Me.Connection
-            Me._commandCollection(0).CommandText = "SELECT          CAST('1900/' + DATENAME(month, task.hiduke) + '/' + DATENAME(day, "& _ 
-                Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      task.hiduke) AS datetime) AS hiduke, m_company.company_name"& _ 
+            Me._commandCollection(0).CommandText = "SELECT          DATEADD(month, MONTH(task.hiduke) - 1, DATEADD(day, DAY(task.hiduke) - 1, "& _ 
+                Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      CAST('19000101' AS datetime))) AS hiduke, m_company.company_name"& _ 
                 Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"FROM            (SELECT          hiduke, company_cd"& _ 
                 Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                       FROM             t_task"& _ 
                 Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                       WHERE           (hiduke BETWEEN @dt1_s AND @dt1_e) AND (company_cd = @com)"& _ 
@@ -164,10 +164,10 @@ Namespace Ds_premiumTableAdapters
                 Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                                             (company_cd = @com)) AS task CROSS JOIN"& _ 
                 Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      m_company"& _ 
                 Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"WHERE           (task.company_cd = @com) AND (m_company.company_cd = @com)"& _ 
-                Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"GROUP BY     CAST('1900/' + DATENAME(month, task.hiduke) + '/' + DATENAME(day, "& _ 
-                Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      task.hiduke) AS datetime), m_company.company_name"& _ 
-                Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"ORDER BY     CAST('1900/' + DATENAME(month, task.hiduke) + '/' + DATENAME(day, "& _ 
-                Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      task.hiduke) AS datetime)"
+                Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"GROUP BY     DATEADD(month, MONTH(task.hiduke) - 1, DATEADD(day, DAY(task.hiduke) - 1, "& _ 
+                Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      CAST('19000101' AS datetime))), m_company.company_name"& _ 
+                Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"ORDER BY     DATEADD(month, MONTH(task.hiduke) - 1, DATEADD(day, DAY(task.hiduke) - 1, "& _ 
+                Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      CAST('19000101' AS datetime)))"
             Me._commandCollection(0).CommandType = Global.System.Data.CommandType.Text
             Me._commandCollection(0).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@com", Global.System.Data.SqlDbType.VarChar, 10, Global.System.Data.ParameterDirection.Input, 0, 0, "company_cd", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
             Me._commandCollection(0).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@dt1_s", Global.System.Data.SqlDbType.DateTime, 8, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
@@ -389,8 +389,8 @@ Namespace Ds_premiumTableAdapters
             Me._commandCollection = New Global.System.Data.SqlClient.SqlCommand(0) {}
             Me._commandCollection(0) = New Global.System.Data.SqlClient.SqlCommand()
             Me._commandCollection(0).Connection = Me.Connection
-            Me._commandCollection(0).CommandText = "SELECT          CAST('1900/' + DATENAME(month, hiduke) + '/' + DATENAME(day, hiduke) "& _ 
-                Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      AS datetime) AS hiduke, ISNULL(tanto, '') AS tanto, ISNULL(comment, '') "& _ 
+            Me._commandCollection(0).CommandText = "SELECT          DATEADD(month, MONTH(hiduke) - 1, DATEADD(day, DAY(hiduke) - 1, "& _ 
+                Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      CAST('19000101' AS datetime))) AS hiduke, ISNULL(tanto, '') AS tanto, ISNULL(comment, '') "& _ 
                 Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      AS comment"& _ 
                 Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"FROM            t_task"& _ 
                 Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"WHERE           (hiduke BETWEEN @dt_s AND @dt_e) AND (company_cd = @com)"& _ 
