@@ -31,6 +31,7 @@ Public Class Frm_Mdi
     Private is_hiduke As Date   '抽出する日付
 
     Private F2 As cmn.progressform
+    Private ib_sqlerror As Boolean = False
     Private c_AutoImport As New System.Collections.Generic.List(Of mailimport.Cls_Thread)
 
     Private Sub CloseAllForm()
@@ -837,12 +838,12 @@ Public Class Frm_Mdi
         Else
 
             Try
-                ' This is the local instance service. WaitForStatus has no timeout, so Load waits
-                ' until the service is running. Any failure to start it is ignored.
+                ' This is the local instance service. Load waits up to one minute for the service
+                ' to run. Any failure to start it is ignored.
                 Dim mssql As New System.ServiceProcess.ServiceController("MSSQL$SYNEMEX", ".")
                 If mssql.Status = ServiceControllerStatus.Stopped Then
                     mssql.Start()
-                    mssql.WaitForStatus(ServiceControllerStatus.Running)
+                    mssql.WaitForStatus(ServiceControllerStatus.Running, TimeSpan.FromSeconds(60))
                 End If
 
             Catch ex As Exception
@@ -1045,6 +1046,7 @@ Public Class Frm_Mdi
             ' must be valid there. INIT replaces any backup sets already in the file. STATS = 1
             ' sends a message at each percent for the progress bar.
             sqlCm.CommandText = "BACKUP DATABASE [TAKUHAI2008] TO  DISK = @filename WITH NOFORMAT, INIT,  NAME = N'TAKUHAI2008 バックアップ',  SKIP, NOREWIND, NOUNLOAD,  STATS = 1"
+            ib_sqlerror = False
             sqlCm.Parameters.AddWithValue("@filename", filename)
 
             ' While this is True, SQL Server errors of severity 16 or less arrive through
@@ -1060,6 +1062,9 @@ Public Class Frm_Mdi
             'コマンド実行
             Call sqlCm.ExecuteNonQuery()
 
+            If ib_sqlerror Then
+                Return False
+            End If
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -1089,6 +1094,7 @@ Public Class Frm_Mdi
         For Each er As SqlError In e.Errors
             Try
                 If er.Class > 10 Then
+                    ib_sqlerror = True
                     cn.FireInfoMessageEventOnUserErrors = False
                     Dim Ex As New ApplicationException(er.ToString())
                     Throw Ex
@@ -1164,6 +1170,7 @@ Public Class Frm_Mdi
         If Not csl_keyEx.BackUpUnitKey Then
             MessageBox.Show("ライセンスキーの一時保存に失敗しました。")
             csl_keyEx.Dispose()
+            OpenMenu()
             Exit Sub
         End If
 
@@ -1172,6 +1179,7 @@ Public Class Frm_Mdi
         If Not cls_keyEx2.BackUpUnitKey Then
             MessageBox.Show("ライセンスキーの一時保存に失敗しました。")
             csl_keyEx.Dispose()
+            OpenMenu()
             Exit Sub
         End If
 
@@ -1288,6 +1296,7 @@ Public Class Frm_Mdi
             ' REPLACE overwrites the existing database. FILE = 1 takes the first backup set, which
             ' is the only set, because BackupNow writes with INIT.
             sqlCm.CommandText = "RESTORE DATABASE [TAKUHAI2008] FROM  DISK = @filename WITH  FILE = 1,  NOUNLOAD, REPLACE , STATS = 1"
+            ib_sqlerror = False
             sqlCm.Parameters.AddWithValue("@filename", filename)
 
             sqlC.FireInfoMessageEventOnUserErrors = True
@@ -1301,6 +1310,9 @@ Public Class Frm_Mdi
             'コマンド実行
             Call sqlCm.ExecuteNonQuery()
 
+            If ib_sqlerror Then
+                Return False
+            End If
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -1334,6 +1346,7 @@ Public Class Frm_Mdi
 
             If Not MySqlDelete(ns_delete, True) Then
 
+                Me.Cursor = Cursors.Default
                 Exit Sub
 
             End If
@@ -1903,9 +1916,9 @@ Public Class Frm_Mdi
             sel_id = fps_list.Cells(crn, 5).Value.ToString
         End If
 
-        If IsNothing(fps_list.Cells(crn, 0).Value) Then
+        If IsNothing(fps_list.Cells(crn, 0).Tag) Then
         Else
-            sel_hiduke = CDate(fps_list.Cells(crn, 0).Value).ToString("yyyy/MM/dd")
+            sel_hiduke = CDate(fps_list.Cells(crn, 0).Tag).ToString("yyyy/MM/dd")
         End If
 
         ' Comparing a String with Nothing treats "" as Nothing, so an empty id also skips the DB
@@ -2108,6 +2121,7 @@ Public Class Frm_Mdi
                 fps_list.AddRows(r, 1)
 
                 fps_list.Cells(r, 0).Value = dtrd("hiduke")
+                fps_list.Cells(r, 0).Tag = dtrd("hiduke")
                 If BlankCheckValue(dtrd("tanto")) <> "" Then
                     fps_list.Cells(r, 2).Value = BlankCheckValue(dtrd("tanto"))
                 End If
@@ -2176,8 +2190,8 @@ Public Class Frm_Mdi
             End If
 
 
-            Dim prm As String() = {"", "", "", "", "", ""}
-            Dim val As String() = {"", "", "", "", "", ""}
+            Dim prm As String() = {"", "", "", "", "", "", ""}
+            Dim val As String() = {"", "", "", "", "", "", ""}
             If chk_index = Nothing Then
                 '登録方法
                 sqlstr = " Insert Into t_task( hiduke, "
@@ -2209,24 +2223,27 @@ Public Class Frm_Mdi
                 If fps_list.Cells(r, 6).Value = 1 Then
 
                     sqlstr = " Update t_task Set "
+                    sqlstr = sqlstr + " hiduke = ?, "
                     sqlstr = sqlstr + " tanto = ?, "
                     sqlstr = sqlstr + " comment = ?, "
                     sqlstr = sqlstr + " kanryo_flg = ? "
-                    ' The row is matched on id, company and the date now in column 0.
+                    ' The row is matched on id, company and the date it was loaded with.
                     sqlstr = sqlstr + " Where id = ? and company_cd = ? and hiduke = ?"
 
-                    prm(0) = "@tanto"
-                    val(0) = n_tanto
-                    prm(1) = "@comment"
-                    val(1) = n_comment
-                    prm(2) = "@kanryo_flg"
-                    val(2) = n_kanryo
-                    prm(3) = "@id"
-                    val(3) = chk_index
-                    prm(4) = "@company_cd"
-                    val(4) = GlovalValiable.ClsGloval.gs_company
-                    prm(5) = "@hiduke"
-                    val(5) = n_hiduke
+                    prm(0) = "@hiduke"
+                    val(0) = n_hiduke
+                    prm(1) = "@tanto"
+                    val(1) = n_tanto
+                    prm(2) = "@comment"
+                    val(2) = n_comment
+                    prm(3) = "@kanryo_flg"
+                    val(3) = n_kanryo
+                    prm(4) = "@id"
+                    val(4) = chk_index
+                    prm(5) = "@company_cd"
+                    val(5) = GlovalValiable.ClsGloval.gs_company
+                    prm(6) = "@hiduke_old"
+                    val(6) = CDate(fps_list.Cells(r, 0).Tag).ToString("yyyy/MM/dd")
 
 
                     If Not ParmExecute(sqlstr, prm, val, True) Then
