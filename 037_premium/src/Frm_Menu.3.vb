@@ -118,7 +118,7 @@ Partial Public Class Frm_Menu
             Call GetSelectionColor(gs_selectbackcolor, gs_selectforecolor)
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         ResumeLayout()
 
@@ -384,7 +384,7 @@ Partial Public Class Frm_Menu
         If sRet = "" Or sRet = Nothing Then
             sRet = "1"
         End If
-        ' This must be an integer. Text that is not numeric throws, and the load handler swallows
+        ' This must be an integer. Text that is not numeric throws, and the load handler reports
         ' it, skipping the remaining settings and the print-table cleanup.
         ClsGloval.gl_relativeday = CType(sRet, Long)
 
