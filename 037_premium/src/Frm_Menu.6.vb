@@ -215,9 +215,11 @@ Partial Public Class Frm_Menu
             MenuControl()
         End If
 
-        ' This selection runs in both branches, so toggling in either direction resets the
-        ' selected tab to the shipping tab for the current entry type.
-        If glovalvaliable.ClsGloval.gs_tyumon_entry = "v3" Then
+        ' This selection runs in both branches, so entering setup selects the basic settings tab
+        ' and returning selects the shipping tab for the current entry type.
+        If Me.cb_gyomu.Text = "戻る" Then
+            GcTabControl1.SelectedTab = tp_kihon
+        ElseIf glovalvaliable.ClsGloval.gs_tyumon_entry = "v3" Then
             GcTabControl1.SelectedIndex = EnumMenu.HassouV3
         Else
             GcTabControl1.SelectedIndex = EnumMenu.Hassou
