@@ -145,6 +145,7 @@ Public Class Frm_Menu2
     With frm
       .SetValue(GlovalValiable.ClsGloval)
       .ShowDialog()
+      .Dispose()
     End With
 
   End Sub
