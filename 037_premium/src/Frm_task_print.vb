@@ -188,7 +188,7 @@ Public Class Frm_task_print
 
                 rpt_task.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Portrait
 
-                Me.CrystalReportViewer1.ReportSource = rpt_task
+                Call SetReportSource(rpt_task)
 
             Case 1
 
@@ -242,7 +242,7 @@ Public Class Frm_task_print
                 ' Only the three-year report is printed landscape.
                 rpt_task_main.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
 
-                Me.CrystalReportViewer1.ReportSource = rpt_task_main
+                Call SetReportSource(rpt_task_main)
 
             Case 2
 
@@ -264,7 +264,7 @@ Public Class Frm_task_print
 
                 rpt_Ct.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Portrait
 
-                Me.CrystalReportViewer1.ReportSource = rpt_Ct
+                Call SetReportSource(rpt_Ct)
 
         End Select
 
@@ -286,11 +286,27 @@ Public Class Frm_task_print
         End With
 
     End Sub
+
+    Private Sub SetReportSource(ByVal new_rpt As Object)
+        Dim old_rpt As Object = Me.CrystalReportViewer1.ReportSource
+        Me.CrystalReportViewer1.ReportSource = new_rpt
+        If old_rpt Is Nothing Then Exit Sub
+        Try
+            old_rpt.Close()
+        Catch ex As Exception
+        End Try
+        Try
+            old_rpt.Dispose()
+        Catch ex As Exception
+        End Try
+    End Sub
     ''' <summary>
     ''' Prints the current ReportSource. Its print options seed the dialog, the user's choices are
     ''' copied back, and PrintToPrinter then uses the chosen copies, collation and page range.
     ''' </summary>
     Private Sub ue_print()
+
+        If Me.CrystalReportViewer1.ReportSource Is Nothing Then Exit Sub
 
         'プリントダイアログ"print dialog control"
         Dim PrintDialog1 As New PrintDialog
