@@ -109,9 +109,9 @@ Public Class Frm_Preview_Free
             If list_name = "LabelPrint" Then
                 '印刷履歴
                 Dim ls As New cls.Cls_Season
-                denname = denname & "を印刷"
+                Dim prtname As String = denname & "を印刷"
                 ' The history is written only for label jobs and only after Print has returned.
-                If ls.CreatePrintRireki(dentype, denname, ClsGloval.gs_company) = False Then
+                If ls.CreatePrintRireki(dentype, prtname, ClsGloval.gs_company) = False Then
                     Exit Sub
                 End If
             End If
