@@ -333,7 +333,7 @@ Public Class Frm_reg
             '非表示項目等を除いて次のコントロールを選択
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
             s = Me.ActiveControl.ToString.ToLower
-            If s = "textbox" Then
+            If TypeOf Me.ActiveControl Is TextBox Then
                 'フォーカス取得時に全選択状態にする
                 CType(Me.ActiveControl, TextBox).SelectAll()
             End If
@@ -511,6 +511,7 @@ Public Class Frm_reg
 
         '取消モードの場合入力項目と画面を再設定
         msubSetEnabled(fps_list.RowCount > 0)
+        pnlChange.Visible = False
 
         txtBarCode.Text = ""
         txtBarCode.Focus()
