@@ -8,6 +8,7 @@ Imports cmn
 Public Class Frm_syogo
     Dim mdteNow As Date
     Dim mfblnFirst As Boolean = False
+    Dim mblnInsertOK As Boolean = False
     '***************************************************************************************
     '***************************************************************************************
     '***************************************************************************************
@@ -61,9 +62,11 @@ Public Class Frm_syogo
         strsql = strsql & gintUriTotal.ToString & ","
         strsql = strsql & Convert.ToInt64(txtGenkin.Text).ToString & ","
         strsql = strsql & Convert.ToInt64(lblKafusoku.Text.Replace(",", "")).ToString() & ")"
+        mblnInsertOK = False
         If MySqlInsert(strsql, True) = False Then
             Exit Sub
         End If
+        mblnInsertOK = True
 
     End Sub
     '***************************************************************************************
@@ -200,6 +203,9 @@ Public Class Frm_syogo
         ' another try. Only sales, customer count and gblnTounyuuSumi are reset here;
         ' gintTounyugaku is left as it is.
         msubInsertDB(mdteNow)
+        If mblnInsertOK = False Then
+            Exit Sub
+        End If
         gblnTounyuuSumi = False
         gintUriTotal = 0
         gintKyakusu = 0
@@ -459,6 +465,11 @@ Public Class Frm_syogo
     End Sub
     '***************************************************************************************
     '***************************************************************************************
+    '***************************************************************************************
+    Private Sub txtGenkin_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGenkin.TextChanged
+        cmdOK.Enabled = False
+
+    End Sub
     '***************************************************************************************
     Private Sub txtGenkin_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtGenkin.KeyPress
         If e.KeyChar = ControlChars.Cr Then
