@@ -181,7 +181,6 @@ Public Class Frm_syohin
                             Else
                                 Call sheetModel.SetValue(rowCount, 7, False)
                             End If
-                            Call sheetModel.SetValue(rowCount, 7, True)
 
                             If dr.Item("syo_flg").ToString = "1" Then
                                 Call sheetModel.SetValue(rowCount, 8, True)
@@ -258,12 +257,13 @@ Public Class Frm_syohin
                 If Not cmd Is Nothing Then
                     cmd.Dispose()
                 End If
-            End Try
 
-            ' The connection is closed only if Open succeeded.
-            If .State = System.Data.ConnectionState.Open Then
-                .Close()
-            End If
+                ' The connection is closed only if Open succeeded.
+                If .State = System.Data.ConnectionState.Open Then
+                    .Close()
+                End If
+                Me.Cursor = Cursors.Default
+            End Try
         End With
 
         Me.Cursor = Cursors.Default
