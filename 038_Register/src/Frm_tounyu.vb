@@ -41,6 +41,9 @@ Public Class Frm_tounyu
         strsql = strsql & gintRegNo.ToString & ",'" & pdteNow.ToString("HH:mm:ss") & "' ,1,"
         strsql = strsql & pintTounyuugaku.ToString & ")"
         If cmn.modMSSSql.MySqlInsert(strsql, True) = True Then
+        Else
+            gblnTounyuuSumi = False
+            MessageBox.Show("登録に失敗しました。")
         End If
     End Sub
 
@@ -59,7 +62,8 @@ Public Class Frm_tounyu
         Else
             ' An all-zero entry such as "000" keeps the button disabled. MaxLength 9 caps the
             ' entry at 999999999.
-            cmdOK.Enabled = IIf(Convert.ToInt64(txtGenkin.Text.Replace(",", "")) = 0, False, True)
+            Dim lngGenkin As Long
+            cmdOK.Enabled = Int64.TryParse(txtGenkin.Text.Replace(",", ""), lngGenkin) AndAlso lngGenkin <> 0
 
         End If
     End Sub
