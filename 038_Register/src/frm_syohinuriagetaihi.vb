@@ -27,7 +27,7 @@ Public Class frm_syohinuriagetaihi
         dlg.InitialDirectory = My.Application.Info.DirectoryPath
         dlg.FileName = Me.Text
         Dim result As DialogResult = dlg.ShowDialog()
-        If result = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If result = System.Windows.Forms.DialogResult.Cancel Then dlg.Dispose() : Exit Sub
 
         With Me.FpSpread1_Sheet1
             .PrintInfo.Header = "/fz""14""/fb1/l前年売上対比表(日別)/n/n"
@@ -54,13 +54,17 @@ Public Class frm_syohinuriagetaihi
             ' Borders are drawn after the header copies are inserted so those rows are framed too;
             ' SpreadLayoutReset runs after RemoveRows, so it resets only the data rows.
             SpreadLayout()
-            Me.FpSpread1.SaveExcel(dlg.FileName)
-            Me.FpSpread1.ActiveSheet.RemoveRows(0, Me.FpSpread1.ActiveSheet.ColumnHeader.Rows.Count)
-            Me.FpSpread1.ActiveSheet.FrozenRowCount = 0
-            SpreadLayoutReset()
+            Dim saved As Boolean = False
+            Try
+                saved = Me.FpSpread1.SaveExcel(dlg.FileName)
+            Finally
+                Me.FpSpread1.ActiveSheet.RemoveRows(0, Me.FpSpread1.ActiveSheet.ColumnHeader.Rows.Count)
+                Me.FpSpread1.ActiveSheet.FrozenRowCount = 0
+                SpreadLayoutReset()
+            End Try
             ' The path is quoted so that a name containing spaces reaches Excel as one argument.
             Dim excelstr As String = """" & dlg.FileName & """"
-            System.Diagnostics.Process.Start("Excel.exe", excelstr)
+            If saved Then System.Diagnostics.Process.Start("Excel.exe", excelstr)
             dlg.Dispose()
         End With
     End Sub
