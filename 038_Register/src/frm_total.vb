@@ -3,7 +3,7 @@ Imports System.Drawing.Printing
 Public Class Frm_total
     Dim reg As Reg_Header
     ''' <summary>
-    ''' True once the sale is saved and the receipt handled. The next Enter then closes the screen.
+    ''' True once the sale is saved. The next Enter then closes the screen.
     ''' </summary>
     Dim mblnTotalSumi As Boolean = False
     Dim mfblnFirst As Boolean = True
@@ -60,7 +60,7 @@ Public Class Frm_total
     ''' KeyPreview is on, so F12 reaches the form even while txtGenkin has focus.
     ''' </summary>
     Private Sub Frm_total_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.F12 Then
+        If e.KeyCode = Keys.F12 AndAlso cmdEnd.Enabled Then
             cmdEnd_Click(Nothing, Nothing)
         End If
     End Sub
@@ -692,13 +692,14 @@ Public Class Frm_total
                         Exit Sub
                     End If
                     ' Example: 10000 handed over on a total of 7,560 gives change 2,440.
-                    mintTsuri = CDec(txtGenkin.Text) - reg.TOTAL
-                    If mintTsuri >= 99999999 Then
+                    Dim decTsuri As Decimal = CDec(txtGenkin.Text) - reg.TOTAL
+                    If decTsuri >= 99999999 Then
                         Timer1.Enabled = True
                         lblMsg.Text = "おつりの額がが不正です。"
                         lblMsg.BackColor = Color.Red
                         Exit Sub
                     End If
+                    mintTsuri = decTsuri
                     lblOtsuri.Text = Format(mintTsuri, "#,##0")
                     'LCD表示(商品名、商品名、数量、単価、金額)
                     If gblnDisp = True Then
@@ -722,6 +723,8 @@ Public Class Frm_total
                 '★レシート印刷処理
 
                 msubInsertDB()
+                mblnTotalSumi = True
+                cmdEnd.Enabled = False
 
                 ' gstrRecceipt PRINT prints and PREV previews. Any other value skips both, but the
                 ' sale is already saved by this point.
@@ -999,8 +1002,8 @@ Public Class Frm_total
                 End If
 
                 ' From here, a further Enter completes the sale. A print or preview error returns
-                ' through Exit Sub before this point, leaving the screen in entry state with
-                ' mblnTotalSumi False.
+                ' through Exit Sub before this point, with mblnTotalSumi already set True after the
+                ' save.
                 mblnTotalSumi = True
                 cmdEnd.Enabled = False
             End If
