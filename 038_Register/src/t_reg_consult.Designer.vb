@@ -231,7 +231,7 @@ Partial Class t_reg_consult
         DateTimeCellType1.DateTimeFormat = FarPoint.Win.Spread.CellType.DateTimeFormat.UserDefined
         DateTimeCellType1.MaximumTime = System.TimeSpan.Parse("23:59:59.9999999")
         DateTimeCellType1.TimeDefault = New Date(2008, 7, 23, 15, 12, 27, 0)
-        DateTimeCellType1.UserDefinedFormat = "hh:mm:ss"
+        DateTimeCellType1.UserDefinedFormat = "HH:mm:ss"
         Me.fps_list.Columns.Get(1).CellType = DateTimeCellType1
         Me.fps_list.Columns.Get(1).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
         Me.fps_list.Columns.Get(1).Label = "発行時刻"
