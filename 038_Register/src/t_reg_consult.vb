@@ -239,6 +239,7 @@ Public Class t_reg_consult
         sfd.InitialDirectory = My.Application.Info.DirectoryPath
         sfd.FileName = Me.Text
         If sfd.ShowDialog() = DialogResult.Cancel Then
+            sfd.Dispose()
             Exit Sub
         End If
 
@@ -265,15 +266,18 @@ Public Class t_reg_consult
         Call SpreadLayout()
 
         'GNZ[UÛ
-        fp_list.SaveExcel(sfd.FileName)
+        Try
+            fp_list.SaveExcel(sfd.FileName)
+        Finally
 
         'SfxgN
-        fp_list.ActiveSheet.RemoveRows(0, fp_list.ActiveSheet.ColumnHeader.Rows.Count)
-        ' The heading rows must be removed and the freeze and borders cleared after saving, or
-        ' they would stay in the on-screen list.
-        fp_list.ActiveSheet.FrozenRowCount = 0
-        Call SpreadLayoutReset()
-        sfd.Dispose()
+            fp_list.ActiveSheet.RemoveRows(0, fp_list.ActiveSheet.ColumnHeader.Rows.Count)
+            ' The heading rows must be removed and the freeze and borders cleared after saving, or
+            ' they would stay in the on-screen list.
+            fp_list.ActiveSheet.FrozenRowCount = 0
+            Call SpreadLayoutReset()
+            sfd.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
