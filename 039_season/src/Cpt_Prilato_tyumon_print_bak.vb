@@ -64,7 +64,10 @@ Public Class Cpt_Prilato_tyumon_print_bak
         ls_str += "WHERE             (w_tyumon.company_cd = '" & Replace(ClsGloval.gs_company, "'", "''") & "') AND (w_tyumon.sysuser = SYSTEM_USER) " & vbCrLf
         ls_str += "ORDER BY       w_tyumon.autoid, todoke_kana, todoke_name, todoke_id"
 
+        ag_status = True
         If Not cmn.modMSSSql.MySqlSelect(ls_str, ds, True) = True Then
+            ag_status = False
+            ds.Clear()
         End If
 
     End Sub
@@ -74,6 +77,11 @@ Public Class Cpt_Prilato_tyumon_print_bak
         'Graphics.PageUnit プロパティを Millimeter に設定します。
         'この設定は 1 mm 単位の測定法で描画するのに役立ちます。
         e.Graphics.PageUnit = GraphicsUnit.Millimeter
+
+        If ds.Tables.Count = 0 Then
+            e.HasMorePages = False
+            Exit Sub
+        End If
 
         Dim lst As New cmn.c_listdraw
         lst.list = e
