@@ -20,7 +20,7 @@ Public Class Cpt_label_print
 
     Public LabelClass As LabelInfo
     Public key As Integer
-    Public il_page As Integer   '印刷ページ
+    Public il_page As Integer = 1   '印刷ページ
     Public il_totalpage As Integer   '印刷ページ
     '保留フラグ
     Public ag_status As Boolean = True
@@ -459,6 +459,8 @@ Public Class Cpt_label_print
                         ' the fourth band, inside the bottom reserve. Example: 2.0 + 0.5 + 0.2
                         ' gives 27 mm.
                         cls.list.Graphics.DrawImage(m, (Convert.ToSingle(CDec(var_yPos) + LeftMargin) + 0.2F) * 10, (var_xPos + 0.2 + var_topmar1 + var_topmar2 + var_topmar3 + var_topmar4 + 0.3 + TopMargin) * 10, decPoint, 3)
+                        m.Dispose()
+                        gcBarcode.Dispose()
 
 
                     End If
