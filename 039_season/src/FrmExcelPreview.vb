@@ -97,6 +97,10 @@ Public Class FrmExcelPreview
 
             pd.Dispose()
             PDialog1.Dispose()
+            If ii_bl = False Then
+                Me.Close()
+                Exit Sub
+            End If
         End If
 
         ' The reads run in order inside one Try. If one throws, that key and every key after it
