@@ -127,8 +127,8 @@ Public Class Frm_Preview_Free
             ' Print history is written only for labels, after Print returns.
             If list_name = "LabelPrint" Then
                 Dim clsCrep As New Cls_Season
-                denname = denname & "を印刷"
-                If clsCrep.CreatePrintRireki(dentype, denname, ClsGloval.gs_company) = False Then
+                Dim rireki_name As String = denname & "を印刷"
+                If clsCrep.CreatePrintRireki(dentype, rireki_name, ClsGloval.gs_company) = False Then
                     Exit Sub
                 End If
             End If
