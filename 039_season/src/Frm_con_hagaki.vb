@@ -76,8 +76,12 @@ Public Class Frm_con_hagaki
 
     Private Sub chk_kanji_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles chk_kanji.KeyDown
         If e.KeyCode = Keys.Enter Then
-            ' When chk_barcode is disabled, Focus fails and Enter leaves focus on chk_kanji.
-            chk_barcode.Focus()
+            ' When chk_barcode is disabled, Enter skips it and moves on to txt_print_su.
+            If chk_barcode.Enabled Then
+                chk_barcode.Focus()
+            Else
+                txt_print_su.Select()
+            End If
             Exit Sub
         End If
     End Sub
