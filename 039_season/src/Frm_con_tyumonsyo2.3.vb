@@ -132,7 +132,7 @@ Partial Public Class Frm_con_tyumonsyo2
                 is_addwhereVer2 = is_addwhereVer2 & strwk & "' ) or" & vbCrLf
                 is_addwhereVer2 = is_addwhereVer2 & "  ms3.hinsyu_cd in ( '"
                 is_addwhereVer2 = is_addwhereVer2 & strwk & "' ) " & vbCrLf
-                is_addwhereVer2 = is_addwhereVer2 & " ) ) "
+                is_addwhereVer2 = is_addwhereVer2 & " ) "
             End If
         ElseIf rb_syo_kotei.Checked = True Then
             SyoKbn = EnumSyoKbn.Kotei
