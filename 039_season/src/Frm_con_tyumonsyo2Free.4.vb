@@ -327,7 +327,7 @@ Partial Public Class Frm_con_tyumonsyo2Free
 
             ' Adding the date range here means the product must have been bought inside the range,
             ' not merely at some time.
-            If ls_wheredt <> "" Then
+            If ls_wheredt <> "" AndAlso ls_gp3 <> "" Then
                 ls_gp3 &= "and " & ls_wheredt
             End If
             If ls_gp3 <> "" Then
@@ -336,7 +336,7 @@ Partial Public Class Frm_con_tyumonsyo2Free
 
             ' Marks that a subquery already carries the date range. The standalone date subquery
             ' below is built only while this stays False.
-            lb_setjk = True
+            lb_setjk = (ls_gp3 <> "")
         End If
 
         ' -------------------------------------------------------------------------
@@ -345,7 +345,7 @@ Partial Public Class Frm_con_tyumonsyo2Free
         If txt_buy_su.Text <> "" Then
             ClsGloval.kaisu = CLng(txt_buy_su.Text)
             ' The count subquery below also takes the date range, so it counts toward lb_setjk.
-            lb_setjk = True
+            If ClsGloval.kaisu <> 0 Then lb_setjk = True
         Else
             ' 0 means no count filter, so typing 0 has the same effect as leaving the field empty.
             ClsGloval.kaisu = 0
@@ -357,7 +357,7 @@ Partial Public Class Frm_con_tyumonsyo2Free
         If txt_buy_amount.Text <> "" Then
             ClsGloval.kingaku = CLng(txt_buy_amount.Text)
             ' The amount subquery below also takes the date range.
-            lb_setjk = True
+            If ClsGloval.kingaku <> 0 Then lb_setjk = True
         Else
             ' 0 means no amount filter.
             ClsGloval.kingaku = 0
