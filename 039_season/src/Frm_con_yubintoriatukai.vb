@@ -88,7 +88,7 @@ Public Class Frm_con_yubintoriatukai
         End If
         ' The ini value is a single line, so line breaks are stored as "</br>". CRLF is replaced
         ' first so it becomes one marker, not two; load turns each marker back into CRLF.
-        SetIniFile("SEIKYU", "tusin", txt_tusin.Text.Replace(vbCrLf, "</br>").Replace(vbCr, "</br>"))
+        SetIniFile("SEIKYU", "tusin", txt_tusin.Text.Replace(vbCrLf, "</br>").Replace(vbCr, "</br>").Replace(vbLf, "</br>"))
 
         If (ModifierKeys And Windows.Forms.Keys.Shift) = Windows.Forms.Keys.Shift Then
             ib_previewflg = True
