@@ -58,6 +58,7 @@ Partial Public Class Frm_season_print
         ' If the connection cannot be set up, the method exits before the grid is cleared.
         If MSSSqlConnect(dataprocessor, True) = False Then Exit Sub
 
+        Try
         Using dbcom As New OleDb.OleDbCommand
             ''create data objects
             dbcom.Connection = dataprocessor
@@ -209,10 +210,13 @@ Partial Public Class Frm_season_print
                 End If
             End Using
         End Using
-
+        Finally
         If dataprocessor.State = ConnectionState.Open Then
             dataprocessor.Close()
         End If
+        dataprocessor.Dispose()
+        Me.Cursor = Cursors.Default
+        End Try
         '件数の設定
         SetSelectKensu()
 
