@@ -949,7 +949,10 @@ Partial Public Class Frm_season_print
                 frmcon.Dispose()
 
                 Me.Cursor = Cursors.WaitCursor
-                CreateWorkData()
+                If CreateWorkData() = False Then
+                    Me.Cursor = Cursors.Default
+                    Exit Sub
+                End If
                 Me.Cursor = Cursors.Default
 
                 Dim frmexcel As New FrmExcelPreview
