@@ -46,7 +46,12 @@ Partial Public Class Frm_season_print
         Application.DoEvents()
 
         Dim SqlCn As New OleDbConnection
-        If MSSSqlConnect(SqlCn, True) = False Then Exit Sub
+        If MSSSqlConnect(SqlCn, True) = False Then
+            SqlCn.Dispose()
+            w_form.Close()
+            w_form.Dispose()
+            Exit Sub
+        End If
 
         Try
             SqlCn.Open()
@@ -58,6 +63,9 @@ Partial Public Class Frm_season_print
             Me.Cursor = Cursors.Default
             'エラーメッセージを表示する
             MessageBox.Show("接続に失敗しました。")
+            SqlCn.Dispose()
+            w_form.Close()
+            w_form.Dispose()
             Exit Sub
         End Try
 
@@ -121,14 +129,14 @@ Partial Public Class Frm_season_print
             If SqlCn.State = ConnectionState.Open Then
                 SqlCn.Close()
             End If
+
+            SqlCn.Dispose()
+
+            'プログレスバー処理 終了-------------------------------------------
+            '------------------------------------------------------------------
+            w_form.Close()
+            w_form.Dispose()
         End Try
-
-        SqlCn.Dispose()
-
-        'プログレスバー処理 終了-------------------------------------------
-        '------------------------------------------------------------------
-        w_form.Close()
-        w_form.Dispose()
 
         ' The preview reads the "SelectedList" report, which uses the w_cust_print rows committed
         ' above.
@@ -634,20 +642,22 @@ Partial Public Class Frm_season_print
         Dim serializer As XmlSerializer = New XmlSerializer(GetType(LabelInfo()))
         'ファイルを開く
         Dim fs As FileStream = New FileStream(listLabelInfoPath, FileMode.Open)
-        loadClasses = CType(serializer.Deserialize(fs), LabelInfo())
-        Dim intLabelCount As Integer = 1
+        Try
+            loadClasses = CType(serializer.Deserialize(fs), LabelInfo())
+            Dim intLabelCount As Integer = 1
 
-        For Each labelInfo As LabelInfo In loadClasses
-            ' Label codes follow the order of LabelInfo.xml, so reordering the file changes which
-            ' code each label gets.
-            ListLabel.Add("L" & intLabelCount.ToString)
-            ListDentype.Add("L" & intLabelCount.ToString)
-            cbo_dentype.Items.Add(labelInfo.LabelName)
-            intLabelCount += 1
-        Next
-
-        'ファイルを閉じる
-        fs.Close()
+            For Each labelInfo As LabelInfo In loadClasses
+                ' Label codes follow the order of LabelInfo.xml, so reordering the file changes which
+                ' code each label gets.
+                ListLabel.Add("L" & intLabelCount.ToString)
+                ListDentype.Add("L" & intLabelCount.ToString)
+                cbo_dentype.Items.Add(labelInfo.LabelName)
+                intLabelCount += 1
+            Next
+        Finally
+            'ファイルを閉じる
+            fs.Close()
+        End Try
     End Sub
 
     Private Sub cb_on_Click(sender As Object, e As EventArgs) Handles cb_on.Click
