@@ -23,13 +23,10 @@ Partial Public Class Frm_season_print
         If cus.SearchKeyCustomer(id, Mod_variable.ClsGloval.gs_company) Then
 
             ' A customer marked as not wanting mailings is removed from the grid unless the
-            ' DM-excluded checkbox is on. When it is on, the row is kept but its cells are not
+            ' DM-excluded checkbox is on. When it is on, the row is kept and its cells are
             ' refreshed.
-            If cus.Cdmejectflg = "1" Then
-                If dm_eject.Checked Then
-                Else
-                    fps_list.RemoveRows(selectrow, 1)
-                End If
+            If cus.Cdmejectflg = "1" And Not dm_eject.Checked Then
+                fps_list.RemoveRows(selectrow, 1)
             Else
 
                 fps_list.Cells(selectrow, 5).Value = cus.Cname
@@ -245,6 +242,9 @@ Partial Public Class Frm_season_print
 
         'ＤＢのコネクションの作成
         If Not modMSSSql.MSSSqlConnect(OleDbConnection1, True) Then
+            OleDbConnection1.Dispose()
+            progressFrm.Close()
+            progressFrm.Dispose()
             Return False
         End If
 
@@ -256,6 +256,9 @@ Partial Public Class Frm_season_print
             End If
             Cursor = Cursors.Default
             MessageBox.Show("接続に失敗しました。")
+            OleDbConnection1.Dispose()
+            progressFrm.Close()
+            progressFrm.Dispose()
             Return False
         End Try
         Dim Trans As System.Data.OleDb.OleDbTransaction = OleDbConnection1.BeginTransaction()
@@ -330,6 +333,9 @@ Partial Public Class Frm_season_print
             If OleDbConnection1.State = ConnectionState.Open Then
                 OleDbConnection1.Close()
             End If
+            OleDbConnection1.Dispose()
+            progressFrm.Close()
+            progressFrm.Dispose()
         End Try
 
         OleDbConnection1.Dispose()
@@ -385,6 +391,8 @@ Partial Public Class Frm_season_print
 
         'ＤＢのコネクションの作成
         If Not modMSSSql.MSSSqlConnect(OleDbConnection, True) Then
+            progressFrm.Close()
+            progressFrm.Dispose()
             Return False
         End If
 
