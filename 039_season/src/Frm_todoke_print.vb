@@ -69,6 +69,7 @@ Public Class Frm_todoke_print
 
         Dim cn As New OleDb.OleDbConnection
         If MSSSqlConnect(cn, True) = False Then Exit Sub
+        Try
         Using cmd As New OleDb.OleDbCommand
             cmd.Connection = cn
 
@@ -189,10 +190,12 @@ Public Class Frm_todoke_print
                 End If
             End Using
         End Using
-
+        Finally
         '接続開放
         If cn.State = ConnectionState.Open Then cn.Close()
+        cn.Dispose()
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     ''' <summary>
