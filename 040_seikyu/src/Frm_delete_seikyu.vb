@@ -68,7 +68,8 @@ Public Class Frm_delete_seikyu
         If rb_dt1.Checked = True Then
             Try
                 ' In month mode the start is the first day of month mtb_ms, and the end comes from
-                ' the first day of month mtb_me. Both months use the year in mtb_y.
+                ' the first day of month mtb_me. Both months use the year in mtb_y, except that an
+                ' end month before the start month is taken from the following year.
                 idt_s = Date.Parse(mtb_y.Text & "/" & mtb_ms.Text & "/01")
                 If cmn.calcCommon.CheckDate(idt_s, "日付") = False Then
                     mtb_y.Focus()
@@ -80,7 +81,9 @@ Public Class Frm_delete_seikyu
                 Exit Sub
             End Try
             Try
-                cmn.calcCommon.GetMatujitu(Date.Parse(mtb_y.Text & "/" & mtb_me.Text & "/01"), idt_e)
+                Dim dt_me As Date = Date.Parse(mtb_y.Text & "/" & mtb_me.Text & "/01")
+                If dt_me < idt_s Then dt_me = dt_me.AddYears(1)
+                cmn.calcCommon.GetMatujitu(dt_me, idt_e)
                 If cmn.calcCommon.CheckDate(idt_e, "日付") = False Then
                     mtb_y.Focus()
                     Exit Sub
@@ -190,7 +193,7 @@ Public Class Frm_delete_seikyu
         ssql = ssql & "( Buy.Denno = buy_detail.Denno ) and ( Buy.den_toroku_dt = buy_detail.den_toroku_dt ) and " & vbCrLf
         ssql = ssql & "( s.company_cd = t_seikyu.company_cd ) and ( s.seikyu_no = t_seikyu.seikyu_no ) and " & vbCrLf
         ssql = ssql & "( s.seikyu_reg_dt = t_seikyu.seikyu_reg_dt ) ) + " & vbCrLf
-        ssql = ssql & "( SELECT SUM(buy_detail.Soryo) FROM Buy, t_seikyu as s, buy_detail " & vbCrLf
+        ssql = ssql & "( SELECT SUM(isnull(buy_detail.Soryo,0)) FROM Buy, t_seikyu as s, buy_detail " & vbCrLf
         ssql = ssql & "WHERE ( s.company_cd = Buy.company_cd ) and ( s.seikyu_no = Buy.seikyu_no ) and" & vbCrLf
         ssql = ssql & "( s.seikyu_reg_dt = Buy.seikyu_reg_dt ) and ( Buy.company_cd = buy_detail.company_cd ) and " & vbCrLf
         ssql = ssql & "( Buy.Denno = buy_detail.Denno ) and ( Buy.den_toroku_dt = buy_detail.den_toroku_dt ) and " & vbCrLf
@@ -228,7 +231,7 @@ Public Class Frm_delete_seikyu
         ssql = ssql & "( Buy.company_cd = buy_detail.company_cd ) and ( Buy.Denno = buy_detail.Denno ) and " & vbCrLf
         ssql = ssql & "( Buy.den_toroku_dt = buy_detail.den_toroku_dt ) and ( s.company_cd = t_seikyu.company_cd ) and " & vbCrLf
         ssql = ssql & "( s.seikyu_no = t_seikyu.seikyu_no ) and ( s.seikyu_reg_dt = t_seikyu.seikyu_reg_dt ) ) + " & vbCrLf
-        ssql = ssql & "( SELECT SUM(buy_detail.Soryo) FROM Buy, t_seikyu as s, buy_detail " & vbCrLf
+        ssql = ssql & "( SELECT SUM(isnull(buy_detail.Soryo,0)) FROM Buy, t_seikyu as s, buy_detail " & vbCrLf
         ssql = ssql & "WHERE ( s.company_cd = Buy.company_cd ) and ( s.seikyu_no = Buy.seikyu_no ) and " & vbCrLf
         ssql = ssql & "( s.seikyu_reg_dt = Buy.seikyu_reg_dt ) and ( Buy.company_cd = buy_detail.company_cd ) and " & vbCrLf
         ssql = ssql & "( Buy.Denno = buy_detail.Denno ) and ( Buy.den_toroku_dt = buy_detail.den_toroku_dt ) and " & vbCrLf
@@ -245,6 +248,7 @@ Public Class Frm_delete_seikyu
         Dim _con As New OleDb.OleDbConnection
         If cmn.modMSSSql.MSSSqlConnect(_con, True) = False Then Exit Sub
 
+        Try
         Using _com As New OleDb.OleDbCommand()
             _com.Connection = _con
             _con.Open()
@@ -343,9 +347,11 @@ Public Class Frm_delete_seikyu
                 End If
             End Using
         End Using
-
-        If _con.State = ConnectionState.Open Then _con.Close()
-        Me.Cursor = Cursors.Default
+        Finally
+            If _con.State = ConnectionState.Open Then _con.Close()
+            _con.Dispose()
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Function ue_preupdate() As Boolean
@@ -465,6 +471,8 @@ Public Class Frm_delete_seikyu
             Exit Sub
         Finally
             If _con.State = ConnectionState.Open Then _con.Close()
+            _con.Dispose()
+            Me.Cursor = Cursors.Default
         End Try
 
         _con.Dispose()
@@ -653,8 +661,9 @@ Public Class Frm_delete_seikyu
 
                 ' column_maxNo stays 0 in this form. Enter on column 0 therefore moves to column 0
                 ' of the next row, and on the last row it stays where it is.
-                If tmpRow = MaxRow And tmpCol = column_maxNo Then
-                ElseIf tmpCol = column_maxNo Then
+                If tmpRow = MaxRow And tmpCol >= column_maxNo Then
+                    tmpCol = column_maxNo
+                ElseIf tmpCol >= column_maxNo Then
                     tmpRow += 1
                     tmpCol = 0
                 Else
