@@ -173,7 +173,7 @@ Partial Public Class Frm_entry_nyukin
         SQL += "( Buy.Denno = buy_detail.Denno ) and ( Buy.den_toroku_dt = buy_detail.den_toroku_dt ) and " & vbCrLf
         SQL += "( s.company_cd = t_seikyu.company_cd ) and ( s.seikyu_no = t_seikyu.seikyu_no ) and " & vbCrLf
         SQL += "( s.seikyu_reg_dt = t_seikyu.seikyu_reg_dt ) ) + " & vbCrLf
-        SQL += "( SELECT SUM(buy_detail.Soryo) FROM Buy, t_seikyu as s, buy_detail " & vbCrLf
+        SQL += "( SELECT SUM(isnull(buy_detail.Soryo,0)) FROM Buy, t_seikyu as s, buy_detail " & vbCrLf
         SQL += "WHERE ( s.company_cd = Buy.company_cd ) and ( s.seikyu_no = Buy.seikyu_no ) and" & vbCrLf
         SQL += "( s.seikyu_reg_dt = Buy.seikyu_reg_dt ) and ( Buy.company_cd = buy_detail.company_cd ) and " & vbCrLf
         SQL += "( Buy.Denno = buy_detail.Denno ) and ( Buy.den_toroku_dt = buy_detail.den_toroku_dt ) and " & vbCrLf
@@ -206,7 +206,7 @@ Partial Public Class Frm_entry_nyukin
         SQL += "( Buy.Denno = buy_detail.Denno ) and ( Buy.den_toroku_dt = buy_detail.den_toroku_dt ) and " & vbCrLf
         SQL += "( s.company_cd = t_seikyu.company_cd ) and ( s.seikyu_no = t_seikyu.seikyu_no ) and " & vbCrLf
         SQL += "( s.seikyu_reg_dt = t_seikyu.seikyu_reg_dt ) ) + " & vbCrLf
-        SQL += "( SELECT SUM(buy_detail.Soryo) FROM Buy, t_seikyu as s, buy_detail " & vbCrLf
+        SQL += "( SELECT SUM(isnull(buy_detail.Soryo,0)) FROM Buy, t_seikyu as s, buy_detail " & vbCrLf
         SQL += "WHERE ( s.company_cd = Buy.company_cd ) and ( s.seikyu_no = Buy.seikyu_no ) and" & vbCrLf
         SQL += "( s.seikyu_reg_dt = Buy.seikyu_reg_dt ) and ( Buy.company_cd = buy_detail.company_cd ) and " & vbCrLf
         SQL += "( Buy.Denno = buy_detail.Denno ) and ( Buy.den_toroku_dt = buy_detail.den_toroku_dt ) and " & vbCrLf
