@@ -415,7 +415,7 @@ Partial Public Class Frm_entry_nyukin
 
         ' If the default account is not in the list, the first account is selected.
         If ListNyukinCd2.IndexOf(gs_nyukin) < 0 Then
-            cbo_nyukin.SelectedIndex = 0
+            If cbo_nyukin.Items.Count > 0 Then cbo_nyukin.SelectedIndex = 0
         Else
             cbo_nyukin.SelectedIndex = ListNyukinCd2.IndexOf(gs_nyukin)
         End If
@@ -650,7 +650,7 @@ Partial Public Class Frm_entry_nyukin
 
                 'キー入力
                 If row = fps_list2.RowCount - 1 And col = 0 Then
-                    If fps_list2.Cells(row, 0).Value IsNot Nothing OrElse _
+                    If fps_list2.Cells(row, 0).Value IsNot Nothing AndAlso _
                        fps_list2.Cells(row, 0).Value <> "" Then
 
                         Call ue_update_nyukin(row)
