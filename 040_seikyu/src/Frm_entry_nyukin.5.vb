@@ -388,6 +388,9 @@ Partial Public Class Frm_entry_nyukin
 
         Dim db_con As New OleDbConnection
         If Not MSSSqlConnect(db_con, True) Then
+            cpsForm.Close()
+            cpsForm.Dispose()
+            db_con.Dispose()
             Return False
         End If
         Try
@@ -397,6 +400,9 @@ Partial Public Class Frm_entry_nyukin
                 db_con.Close()
             End If
             Me.Cursor = Cursors.Default
+            cpsForm.Close()
+            cpsForm.Dispose()
+            db_con.Dispose()
             MessageBox.Show("接続に失敗しました。")
             Return False
         End Try
@@ -453,12 +459,15 @@ Partial Public Class Frm_entry_nyukin
             tran.Commit()
         Catch ex As Exception
             tran.Rollback()
+            cpsForm.Close()
+            cpsForm.Dispose()
             MessageBox.Show(ex.Message)
             Return False
         Finally
             If db_con.State = ConnectionState.Open Then
                 db_con.Close()
             End If
+            db_con.Dispose()
         End Try
 
         db_con.Dispose()
@@ -524,6 +533,7 @@ Partial Public Class Frm_entry_nyukin
                 Try
                     SeiNo = Convert.ToInt64(SeiNo).ToString
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                     Return False
                 End Try
                 '請求№
@@ -531,6 +541,7 @@ Partial Public Class Frm_entry_nyukin
                 Try
                     Nyukin = Convert.ToInt64(Nyukin).ToString
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                     Return False
                 End Try
                 If Not Decimal.TryParse(cs.Item(13).ToString, Amount) Then
@@ -561,6 +572,7 @@ Partial Public Class Frm_entry_nyukin
             Next
 
         Catch Ex As Exception
+            MessageBox.Show(Ex.Message)
             Return False
         End Try
 
