@@ -77,8 +77,8 @@ Public Class Frm_entry_seikyudt
         '請求日(受付日)
         If rb_dt1.Checked Then
             Try
-                ' Start is the 1st of the start month. Both start and end use the single year in
-                ' mtb_y.
+                ' Start is the 1st of the start month in the year in mtb_y. An end month earlier
+                ' than the start month falls in the following year.
                 idt_s = Date.Parse(mtb_y.Text & "/" & mtb_ms.Text & "/01")
                 If CheckDate(idt_s, "日付") = False Then
                     mtb_y.Focus()
@@ -91,7 +91,7 @@ Public Class Frm_entry_seikyudt
             End Try
             Try
                 ' The end date is filled into idt_e by GetMatujitu from the 1st of the end month.
-                GetMatujitu(Date.Parse(mtb_y.Text & "/" & mtb_me.Text & "/01"), idt_e)
+                GetMatujitu(Date.Parse(mtb_y.Text & "/" & mtb_me.Text & "/01").AddYears(If(CInt(mtb_me.Text) < CInt(mtb_ms.Text), 1, 0)), idt_e)
                 If CheckDate(idt_e, "日付") = False Then
                     mtb_y.Focus()
                     Exit Sub
@@ -210,6 +210,7 @@ Public Class Frm_entry_seikyudt
         cnn = New OleDbConnection
 
         If Not MSSSqlConnect(cnn, True) Then Exit Sub '戻り値作業とログインチェック
+        Try
         Using comm As New OleDbCommand
 
             comm.Connection = cnn
@@ -273,9 +274,11 @@ Public Class Frm_entry_seikyudt
                 End If
             End Using
         End Using
-
-        If cnn.State = ConnectionState.Open Then cnn.Close()
-        Me.Cursor = Cursors.Default
+        Finally
+            If cnn.State = ConnectionState.Open Then cnn.Close()
+            cnn.Dispose()
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Function ue_preupdate() As Boolean
@@ -470,29 +473,32 @@ Public Class Frm_entry_seikyudt
                     childfrm.idt_selectDate = CType(fps_list.Cells(e.Row, 1).Value, Date)
                 End If
 
-                ' The picker is modeless and SetDateOfCalendar writes to the active row at the
-                ' moment a day is clicked, not to e.Row. If the active row changes while the
-                ' picker is open, the date lands on the new active row.
-                AddHandler childfrm.Click_day, AddressOf SetDateOfCalendar
+                ' The picker is modeless, so the row is captured here and the picked day is
+                ' written to e.Row even if the active row changes while the picker is open.
+                Dim ln_calrow As Integer = e.Row
+                AddHandler childfrm.Click_day, Sub(dt As Date) SetDateOfCalendarRow(dt, ln_calrow)
                 childfrm.Show()
         End Select
 
     End Sub
 
     Private Sub SetDateOfCalendar(ByVal dt As Date)
+        SetDateOfCalendarRow(dt, fps_list.ActiveRowIndex)
+    End Sub
+
+    Private Sub SetDateOfCalendarRow(ByVal dt As Date, ByVal row As Integer)
         ' The picked date also becomes idt_date, so later ticks and "全てON" reuse it.
-        fps_list.Cells(fps_list.ActiveRowIndex, 1).Value = dt.ToString("yyyy/MM/dd")
+        fps_list.Cells(row, 1).Value = dt.ToString("yyyy/MM/dd")
         idt_date = dt
         mod_flg = True
-        fps_list.Cells(fps_list.ActiveRowIndex, 13).Value = 1
+        fps_list.Cells(row, 13).Value = 1
     End Sub
 
     Private Sub fp_list_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles fp_list.CellClick
         If e.RowHeader = True Then Exit Sub
         If e.ColumnHeader = True Then Exit Sub
 
-        ' The active row is what the calendar callback writes to, so a click keeps it on the
-        ' clicked row.
+        ' A click keeps the active row on the clicked row.
         fps_list.ActiveRowIndex = e.Row
     End Sub
 
