@@ -172,6 +172,7 @@ Partial Public Class Frm_modify_seikyu
             Exit Sub
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
+            Me.Cursor = Cursors.Default
         End Try
         Conn.Dispose()
         Me.Cursor = Cursors.Default
