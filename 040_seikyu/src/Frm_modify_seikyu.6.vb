@@ -372,9 +372,9 @@ Partial Public Class Frm_modify_seikyu
                         Return False
                     End If
                 Case "Panel"
-                    Call CheckEdit(c)
+                    If Not CheckEdit(c) Then Return False
                 Case "GroupBox"
-                    Call CheckEdit(c)
+                    If Not CheckEdit(c) Then Return False
                 Case "MaskedTextBox"
                     If ht(c.name.ToString) <> c.text Then
                         ''変更されている
