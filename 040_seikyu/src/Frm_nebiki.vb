@@ -81,10 +81,10 @@ Public Class Frm_nebiki
 
         Next
 
-        ' The gap left by rounding is added to the discount.
+        ' The gap left by rounding is moved into the discount.
         If sg_seikyuuamout < sg_seikyu Then
             '値引額に計算結果で発生した端数を差し引く
-            il_nebiki = il_nebiki + (sg_seikyu - sg_seikyuuamout)
+            il_nebiki = il_nebiki - (sg_seikyu - sg_seikyuuamout)
         Else
             il_nebiki = il_nebiki + (sg_seikyuuamout - sg_seikyu)
         End If
