@@ -190,6 +190,7 @@ Public Class Frm_search_seikyu
         End If
 
 
+        Try
         Using ocm As New OleDbCommand
             ocm.Connection = cn
             cn.Open()
@@ -258,15 +259,22 @@ Public Class Frm_search_seikyu
                     fp_list.ResumeLayout(True)
                 Else
                     '0件
+                    Call SetSelectKensu()
                 End If
             End Using
         End Using
+        Catch ex As Exception
+            fp_list.ResumeLayout(True)
+            Me.Cursor = Cursors.Default
+            MessageBox.Show(ex.Message)
+        Finally
 
         If cn.State = ConnectionState.Open Then
             cn.Close()
         End If
 
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub ue_export()
@@ -1080,6 +1088,8 @@ Public Class Frm_search_seikyu
         Dim cn As New OleDbConnection
 
         If MSSSqlConnect(cn, True) = False Then
+            progressform.Close()
+            progressform.Dispose()
             Return False
         End If
 
@@ -1091,12 +1101,15 @@ Public Class Frm_search_seikyu
                 cn.Close()
             End If
             Me.Cursor = Cursors.Default
+            progressform.Close()
+            progressform.Dispose()
             MessageBox.Show("接続に失敗しました。")
             Return False
         End Try
 
         Dim commandTran As OleDbTransaction
         commandTran = cn.BeginTransaction
+        Me.Enabled = False
         Try
             For i As Integer = 0 To fps_list.RowCount - 1
                 If CBool((fps_list.Cells(i, 0).Value)) = True Then
@@ -1265,9 +1278,12 @@ Public Class Frm_search_seikyu
 
         Catch ex As Exception
             commandTran.Rollback()
+            progressform.Close()
+            progressform.Dispose()
             MessageBox.Show(ex.Message)
             Return False
         Finally
+            Me.Enabled = True
             '接続を閉じる
             If cn.State = ConnectionState.Open Then
                 cn.Close()
