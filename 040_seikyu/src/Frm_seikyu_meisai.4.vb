@@ -268,6 +268,7 @@ Partial Public Class Frm_seikyu_meisai
         is_biko2 = wfrm.is_biko2
         is_biko3 = wfrm.is_biko3
         is_biko4 = wfrm.is_biko4
+        wfrm.Dispose()
 
         'TEMPデータ(請求備考1~4)を更新
         UpdTempBiko()
