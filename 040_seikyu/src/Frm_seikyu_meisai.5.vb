@@ -267,7 +267,9 @@ Partial Public Class Frm_seikyu_meisai
             ' After the editor closes, the discount and billing date are copied back and the
             ' preview is rebuilt.
             If seikyu_update.seikyudeleteflg = True Then
+                seikyu_update.Dispose()
                 Me.Close()
+                Exit Sub
             End If
 
             txt_nebiki.Text = seikyu_update.is_nebiki
@@ -544,6 +546,7 @@ Partial Public Class Frm_seikyu_meisai
                     ' and the array access throws.
                     CurrentClass = loadClasses(ListLabel.IndexOf(is_okurijo))
                 Catch ex As Exception
+                    Me.Cursor = Cursors.Default
                     MessageBox.Show(ex.Message)
                     Exit Sub
                 End Try
@@ -582,6 +585,8 @@ Partial Public Class Frm_seikyu_meisai
 
         'DB接続
         If MSSSqlConnect(oleDbConnection1, True) = False Then
+            w_cls.Close()
+            w_cls.Dispose()
             Return False
         End If
         Try
@@ -592,6 +597,8 @@ Partial Public Class Frm_seikyu_meisai
             End If
             Me.Cursor = Cursors.Default
             MessageBox.Show("接続に失敗しました。")
+            w_cls.Close()
+            w_cls.Dispose()
             Return False
         End Try
 
@@ -608,6 +615,8 @@ Partial Public Class Frm_seikyu_meisai
                 If oleDbConnection1.State = ConnectionState.Open Then
                     oleDbConnection1.Close()
                 End If
+                w_cls.Close()
+                w_cls.Dispose()
                 Return False
             End If
 
@@ -631,6 +640,8 @@ Partial Public Class Frm_seikyu_meisai
                     If oleDbConnection1.State = ConnectionState.Open Then
                         oleDbConnection1.Close()
                     End If
+                    w_cls.Close()
+                    w_cls.Dispose()
                     Return False
                 End If
 
