@@ -195,7 +195,7 @@ Partial Public Class Frm_seikyu_meisai
                         sline = ""
                         For Each dc As DataColumn In ds_kbn6.Tables(0).Columns
                             If sline <> "" Then sline += ","
-                            sline += cmnModule.BlankCheckValue(dr(dc.ColumnName), cmnModule.TypeS.Str).ToString
+                            sline += CsvField(cmnModule.BlankCheckValue(dr(dc.ColumnName), cmnModule.TypeS.Str).ToString)
                         Next
                         writer.WriteLine(sline)
                     Next
@@ -203,8 +203,11 @@ Partial Public Class Frm_seikyu_meisai
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try
+        Else
+            ds_kbn6.Dispose()
+            Exit Sub
         End If
-        ' ue_update and the saved message still run when no rows matched or the write failed after
+        ' ue_update and the saved message still run when the write failed after
         ' showing its error.
         ds_kbn6.Dispose()
         ue_update()
@@ -304,13 +307,24 @@ Partial Public Class Frm_seikyu_meisai
         objFrm.il_seikyuamout = il_seikyuamout
         objFrm.ShowDialog()
         ' Cancelling leaves txt_nebiki unchanged.
-        If objFrm.ib_rt = False Then Exit Sub
+        If objFrm.ib_rt = False Then
+            objFrm.Dispose()
+            Exit Sub
+        End If
 
         txt_nebiki.Text = objFrm.il_nebiki.ToString
+        objFrm.Dispose()
         ' The LostFocus handler is called directly with null sender and args, so it must not
         ' depend on them.
         txt_nebiki_LostFocus(Nothing, Nothing)
     End Sub
+
+    Private Function CsvField(ByVal s As String) As String
+        If s.IndexOfAny(New Char() {","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+            Return """" & s.Replace("""", """""") & """"
+        End If
+        Return s
+    End Function
 
 
 End Class
