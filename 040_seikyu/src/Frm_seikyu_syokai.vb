@@ -386,6 +386,7 @@ Public Class Frm_seikyu_syokai
         If MSSSqlConnect(sql_cn, True) = False Then
             Exit Sub
         End If
+        Try
         Using sql_com As New OleDb.OleDbCommand()
             sql_com.Connection = sql_cn
             sql_cn.Open()
@@ -398,6 +399,7 @@ Public Class Frm_seikyu_syokai
             ' Rows are cleared before reading, so an empty result leaves the grid with no rows at
             ' all, total row included.
             fps_list.RowCount = 0
+            il_lastclickedrow = 0
             Cursor = Cursors.WaitCursor
             Using objReader As OleDb.OleDbDataReader = sql_com.ExecuteReader()
                 Dim X As Integer = 0
@@ -515,11 +517,15 @@ Public Class Frm_seikyu_syokai
 
             End Using
         End Using
+        Finally
         ' sql_cn is not in a Using block, so it is closed here.
         If sql_cn.State = System.Data.ConnectionState.Open Then
             sql_cn.Close()
         End If
+        sql_cn.Dispose()
         Cursor = Cursors.Default
+        fp_list.ResumeLayout(True)
+        End Try
     End Sub
 
     Private Sub ue_print()
