@@ -40,6 +40,7 @@ Public Class frm_con_cvs
         'ボタン  クリック時処理
         If txt_filename.Text = "" Then
             MessageBox.Show("保存先を指定してください。")
+            ib_rt = False
             Exit Sub
         End If
         If rb_add.Checked = True Then
