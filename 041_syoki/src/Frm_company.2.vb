@@ -15,8 +15,12 @@ Partial Public Class Frm_company
                                                 MessageBoxIcon.None, _
                                                 MessageBoxDefaultButton.Button2)
             If res = DialogResult.Yes Then
-                ' e.Cancel is never set, so the form closes whatever the answer is and whatever
-                ' ue_update does.
+                ' If the entered data does not pass ue_preupdate, e.Cancel keeps the form open so
+                ' the edits are not lost.
+                If ue_preupdate() = False Then
+                    e.Cancel = True
+                    Return
+                End If
                 ue_update()
             End If
         End If
