@@ -23,10 +23,10 @@ Partial Public Class Frm_company
     Private Sub SetGlovalValiable()
 
         ClsGloval.gs_company = is_dbcd
-        ' Needs a selection in both combos. Index 0 is the blank entry, so the stored code is then
+        ' With no selection the blank entry at index 0 is used, so the stored code is then
         ' empty.
-        ClsGloval.gs_inidenpyo = ListDentype(cbo_ini_dentype.SelectedIndex)
-        ClsGloval.gs_nyukin = ListNyukin(cbo_ini_nyukin.SelectedIndex)
+        ClsGloval.gs_inidenpyo = ListDentype(Max(cbo_ini_dentype.SelectedIndex, 0))
+        ClsGloval.gs_nyukin = ListNyukin(Max(cbo_ini_nyukin.SelectedIndex, 0))
         Try
             ' The field holds a year and month, and "/01" makes it the first day of that month.
             ' Under Option Strict Off the string converts to a date on assignment. Text that
@@ -507,9 +507,13 @@ Partial Public Class Frm_company
                         Return False
                     End If
                 Case "Panel"
-                    Call CheckEdit(v)
+                    If CheckEdit(v) = False Then
+                        Return False
+                    End If
                 Case "GroupBox"
-                    Call CheckEdit(v)
+                    If CheckEdit(v) = False Then
+                        Return False
+                    End If
                 Case "MaskedTextBox"
                     If ht.Item(v.name.ToString) <> v.text Then
                         Return False
