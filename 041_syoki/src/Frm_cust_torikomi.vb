@@ -10,12 +10,14 @@ Public Class Frm_cust_torikomi
         Dim frm As New frm_import_v3(ClsGloval.gs_company)
         ' ShowDialog blocks, so this form closes only after the conversion form is dismissed.
         frm.ShowDialog()
+        frm.Dispose()
         Me.Close()
     End Sub
 
     Private Sub cb_import_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_import.Click
         Dim frm As New frm_import()
         frm.ShowDialog()
+        frm.Dispose()
         Me.Close()
     End Sub
 
