@@ -495,13 +495,15 @@ Partial Public Class Frm_company
                 'E-mail
                 txt_company_email.Text = CStr(cmnModule.BlankCheckValue(dr.Item("company_email"), cmnModule.TypeS.Str))
                 ' DBNull.ToString returns "", and "" compared with Nothing is True, so a null
-                ' column leaves the fiscal-month field as it was.
+                ' column clears the fiscal-month field.
                 If dr.Item("season_dt").ToString <> Nothing Then
                     Dim season_dt As Date = CDate(dr.Item("season_dt").ToString)
 
                     ' For example, 2014-04-01 shows as "2014/04", the form ue_update expects
                     ' before it appends "/01".
                     txt_season_dt.Text = season_dt.Year.ToString & "/" & season_dt.Month.ToString("00")
+                Else
+                    txt_season_dt.Text = ""
                 End If
                 '消費税率
                 If dr.Item("tax_rates").ToString = Nothing Then
