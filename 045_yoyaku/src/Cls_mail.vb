@@ -213,7 +213,13 @@ Public Class Cls_mail
             Case "1"
                 'pop before smtp
                 'DnsオブジェクトでIPアドレスを指定する。
-                Dim ipAddress As IPAddress = Dns.GetHostEntry(is_popserver).AddressList(0)
+                Dim ipAddress As IPAddress
+                Try
+                    ipAddress = Dns.GetHostEntry(is_popserver).AddressList(0)
+                Catch ex As Exception
+                    MessageBox.Show("メール送信でエラー。" & ex.Message, "メール")
+                    Return False
+                End Try
                 'ログオン情報を入力
                 Dim logon As New BasicPopLogon(is_user, is_pwd)
                 Dim pop As New PopClient(logon, ipAddress, is_popport)
@@ -302,11 +308,13 @@ Public Class Cls_mail
                 Return False
             End If
 
-            'メール送信
-            client.SendMail(mw)
-
-            'SMTPサーバーとの切断。
-            client.Close()
+            Try
+                'メール送信
+                client.SendMail(mw)
+            Finally
+                'SMTPサーバーとの切断。
+                client.Close()
+            End Try
 
         Catch ex As Exception
 
