@@ -1,8 +1,8 @@
 Public Class FrmConHiduke
     ''' <summary>
-    ''' In this form only cb_close sets this to False, so closing any other way still reports True.
+    ''' In this form only ue_ok sets this to True, so closing any other way reports False.
     ''' </summary>
-    Public ib_rc As Boolean = True
+    Public ib_rc As Boolean = False
     Public idt_dts As Date
     Public idt_dte As Date
 
@@ -19,6 +19,7 @@ Public Class FrmConHiduke
             Return
         End If
 
+        ib_rc = True
         Me.Close()
     End Sub
 
