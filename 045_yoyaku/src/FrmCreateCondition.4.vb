@@ -57,14 +57,16 @@ Partial Public Class FrmCreateCondition
         If rb_irai_sitei.Checked = True Then
             '依頼主が指定の場合
             Try
-                ' A non-numeric lbl_irai_id makes CLng throw. The exception is swallowed, the
-                ' lookup is skipped and the run continues with cls_customer not searched.
+                ' A non-numeric lbl_irai_id makes CLng throw. The lookup is skipped and the
+                ' function returns False.
                 iCustomerID = CLng(lbl_irai_id.Text)
                 If cls_customer.SearchKeyCustomer(iCustomerID, ClsGloval.gs_company) = False Then
                     cls_customer.Dispose()
                     Return False
                 End If
             Catch ex As Exception
+                cls_customer.Dispose()
+                Return False
             End Try
         End If
 
@@ -232,10 +234,12 @@ Partial Public Class FrmCreateCondition
                     If rb_seikyu_sitei.Checked = True Then
                         '請求先指定
                         Try
-                            ' A non-numeric lbl_seikyu_id leaves seikyu_cd as it was.
+                            ' A non-numeric lbl_seikyu_id rolls back the batch and returns False.
                             iNousaki = CLng(lbl_seikyu_id.Text)
                             in_str_buy.seikyu_cd = iNousaki.ToString
                         Catch ex As Exception
+                            tsT.Rollback()
+                            Return False
                         End Try
                     End If
                     in_str_buy.biko = BlankCheckValue(txb_memo.Text)
