@@ -138,8 +138,8 @@ Public Class FrmFaxPreview
         If svf.ShowDialog = Windows.Forms.DialogResult.OK Then
             '存在すればそのままで書き込む
             ViewerControl1.SaveAs(svf.FileName, ExcelVersion.EXCEL2003)
+            Call cmn.cmnModule.sWaitTime(1000L, "保存しました")
         End If
-        Call cmn.cmnModule.sWaitTime(1000L, "保存しました")
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -173,6 +173,7 @@ Public Class FrmFaxPreview
 
             ue_preview()
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -227,6 +228,7 @@ Public Class FrmFaxPreview
         ' One transaction covers every recipient: either all history rows are committed or none
         ' are.
         MsTran = ms_connect.BeginTransaction
+        Dim cr2 As AdvanceSoftware.VBReport8.CellReport = Nothing
 
         Try
             ' values and params are parallel arrays. OLE DB ? placeholders are positional, so
@@ -243,7 +245,6 @@ Public Class FrmFaxPreview
             Dim ls_kanri As String
             Dim Fax_no As String
             Dim row As DataRow
-            Dim cr2 As AdvanceSoftware.VBReport8.CellReport
             Dim strsql As String
 
             Dim potTemplate As String
@@ -328,7 +329,6 @@ Public Class FrmFaxPreview
 
             ' The status tool is launched only after this commit succeeds.
             MsTran.Commit()
-            cr2.Dispose()
 
         Catch ex As Exception
             '異常発生
@@ -337,6 +337,9 @@ Public Class FrmFaxPreview
             Exit Sub
 
         Finally
+            If cr2 IsNot Nothing Then
+                cr2.Dispose()
+            End If
             If ms_connect.State = ConnectionState.Open Then
                 ms_connect.Close()
             End If
