@@ -29,6 +29,7 @@ Partial Public Class FrmHassouYotei
             Exit Sub
         End If
 
+        Try
         Using cmd As New OleDbCommand()
 
             cmd.Connection = Cn
@@ -264,17 +265,20 @@ Partial Public Class FrmHassouYotei
 
         End Using
 
+        Finally
         ' The connection is not in a Using block, so it is closed explicitly here.
         If Cn.State = ConnectionState.Open Then
             Cn.Close()
         End If
+        Cn.Dispose()
 
-        ' This matches the SuspendLayout above. Layout resumes only after all rows are filled and
-        ' the connection is closed.
+        ' This matches the SuspendLayout above. Layout resumes after the rows are filled, or after
+        ' reading fails, and after the connection is closed.
         fp_list.ResumeLayout(True)
 
 
         Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 
