@@ -27,6 +27,7 @@ Partial Public Class FrmHassouYotei
 
         Dim transA As OleDbTransaction
         Dim loop_cnt As Integer
+        Dim saved_rows As New System.Collections.Generic.List(Of Integer)
 
 
         Dim c_t_date As DateTime
@@ -211,7 +212,7 @@ Partial Public Class FrmHassouYotei
                     is_kumiawase_flg1 = cls_syohin.kumiawase_flg
                     cls_syohin.Dispose()
 
-                    If fps_list.Cells(loop_cnt, 16).Value.ToString <> Nothing Then
+                    If fps_list.Cells(loop_cnt, 16).Value IsNot Nothing Then
                         If fps_list.Cells(loop_cnt, 16).Value.ToString = "" Then
                         Else
                             is_syohin2 = fps_list.Cells(loop_cnt, 16).Value
@@ -231,7 +232,7 @@ Partial Public Class FrmHassouYotei
                         End If
                     End If
 
-                    If fps_list.Cells(loop_cnt, 18).Value.ToString <> Nothing Then
+                    If fps_list.Cells(loop_cnt, 18).Value IsNot Nothing Then
                         If fps_list.Cells(loop_cnt, 18).Value.ToString = "" Then
                         Else
                             is_syohin3 = fps_list.Cells(loop_cnt, 18).Value
@@ -416,10 +417,10 @@ Partial Public Class FrmHassouYotei
                         Return False
                     End If
 
-                    ' Clearing the change flag marks this row as written. Save only visits rows
+                    ' The change flag of this row is cleared once the commit succeeds. Save only visits rows
                     ' whose column 24 is 1, so any edit path that does not set the flag is never
                     ' saved.
-                    fps_list.Cells(loop_cnt, 24).Value = 0
+                    saved_rows.Add(loop_cnt)
                 End If
                 pgf.Pgbar.Value = loop_cnt
                 ' Repainting every 20 rows keeps the form responsive without calling DoEvents on
@@ -451,6 +452,9 @@ Partial Public Class FrmHassouYotei
 end_syori:
 
         ' Cleared only after a successful commit.
+        For Each saved_row As Integer In saved_rows
+            fps_list.Cells(saved_row, 24).Value = 0
+        Next
         mod_flg = False
         sWaitTime(1000, "保存しました")
 
@@ -583,10 +587,10 @@ end_syori:
                 Else
                     d_calendar.idt_selectDate = Convert.ToDateTime(fps_list.Cells(e.Row, 2).Value)
                 End If
-                ' The calendar is modeless. Its callback writes to whichever row is active when a
-                ' day is picked, not to e.Row. CellClick keeps the active row in step with the
-                ' clicked cell.
-                AddHandler d_calendar.Click_day, AddressOf detail_dataset
+                ' The calendar is modeless. Its callback writes to the row whose button opened
+                ' it, even if another row is active when a day is picked.
+                Dim cal_row As Integer = e.Row
+                AddHandler d_calendar.Click_day, Sub(dt As DateTime) detail_dataset(dt, cal_row)
                 d_calendar.Show()
                 '希望納期（日付選択開始時間移動）
             Case 5
@@ -615,13 +619,13 @@ end_syori:
 
 
     End Sub
-    Private Sub detail_dataset(ByVal dt As DateTime)
+    Private Sub detail_dataset(ByVal dt As DateTime, ByVal row As Integer)
         ' Stored as text, while detail_dataset2 stores a DateTime in this column. Both forms are
         ' read through Convert.ToDateTime on save.
-        fps_list.Cells(fps_list.ActiveRowIndex, 2).Value = dt.ToString("yyyy/MM/dd")
+        fps_list.Cells(row, 2).Value = dt.ToString("yyyy/MM/dd")
         ' The picked day becomes the date used by later checkbox ticks.
         idt_date = dt
-        fps_list.Cells(fps_list.ActiveRowIndex, 24).Value = 1
+        fps_list.Cells(row, 24).Value = 1
 
         mod_flg = True
     End Sub
