@@ -38,6 +38,7 @@ Partial Public Class FrmHassouYotei
             ' active cell.
             If fps_list.Cells(changerowNo, changecolomnNo).Locked Or fps_list.Columns(changecolomnNo).Locked Then
                 fp_list_KeyDown(sender, e)
+                Return
             End If
 
             Dim GetTypeName As String = fps_list.GetCellType(changerowNo, changecolomnNo).ToString.ToLower
