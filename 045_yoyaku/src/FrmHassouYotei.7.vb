@@ -178,7 +178,7 @@ Partial Public Class FrmHassouYotei
             dtp_s.Text = GlovalValiable.ClsGloval.gdt_season.Date.ToString("yyyy/MM/dd")
             dtp_e.Text = DateTime.Today.Date.ToString("yyyy/MM/dd")
         End If
-        dtp_hidukes.Text = GlovalValiable.ClsGloval.gdt_season.Date.ToString("yyyy/MM/dd")
+        dtp_hidukes.Text = If(GlovalValiable.ClsGloval.gdt_season = Nothing, DateTime.Today, GlovalValiable.ClsGloval.gdt_season).Date.ToString("yyyy/MM/dd")
         dtp_hidukee.Text = DateTime.Today.Date.ToString("yyyy/MM/dd")
 
         '摘要マスター取得
