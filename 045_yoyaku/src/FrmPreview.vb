@@ -67,6 +67,7 @@ Public Class FrmPreview
             Case "Fax"
                 cb_search.Visible = False
                 Button2.Visible = ib_savevisible
+                Dim old_report As Object = CrystalReportViewer1.ReportSource
                 l_tem = New Object
                 l_tem = New crp_fax
                 ' The relative path is resolved against the current working directory, not the
@@ -77,6 +78,10 @@ Public Class FrmPreview
                 l_tem.SetDataSource(ds_fax)
                 l_tem.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Portrait
                 CrystalReportViewer1.ReportSource = l_tem
+                If TypeOf old_report Is CrystalDecisions.CrystalReports.Engine.ReportDocument Then
+                    CType(old_report, CrystalDecisions.CrystalReports.Engine.ReportDocument).Close()
+                    CType(old_report, CrystalDecisions.CrystalReports.Engine.ReportDocument).Dispose()
+                End If
 
             Case "SelectedList"
                 cb_search.Visible = False
@@ -175,6 +180,7 @@ Public Class FrmPreview
 
         ldlg_zoom.ShowDialog()
         CrystalReportViewer1.Zoom(ldlg_zoom.ii_zoom)
+        ldlg_zoom.Dispose()
 
     End Sub
 
@@ -198,6 +204,7 @@ Public Class FrmPreview
         ' Clearing the flag in the dialog closes the preview without writing the edited text back.
         If Me.ib_yusenflg = True And dlg.ib_yusenflg = False Then
             Me.ib_yusenflg = False
+            dlg.Dispose()
             Me.Close()
             Exit Sub
         End If
@@ -208,6 +215,7 @@ Public Class FrmPreview
         Next
         Me.ib_yusenflg = dlg.ib_yusenflg
         Me.is_honbun = dlg.is_honbun
+        dlg.Dispose()
         ue_preview()
     End Sub
 End Class
