@@ -574,6 +574,7 @@ Partial Public Class FrmReservation
         ' The handler lets this screen receive the customer saved in the dialog.
         AddHandler fcust.Add_After_Customer, AddressOf Me.AddcustomerIrai
         fcust.ShowDialog()
+        fcust.Dispose()
     End Sub
 
     ''' <summary>
@@ -612,6 +613,7 @@ Partial Public Class FrmReservation
         fcust.CustKbn = EnumCustomerKbn.Seikyu
         AddHandler fcust.Add_After_Customer, AddressOf Me.Addcustomer_Seikyu
         fcust.ShowDialog()
+        fcust.Dispose()
     End Sub
     ''' <summary>
     ''' 修正
