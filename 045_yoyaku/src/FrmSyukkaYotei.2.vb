@@ -54,6 +54,7 @@ Partial Public Class FrmSyukkaYotei
                     'その他のエラー
                     ' エラーメッセージを表示する
                     MessageBox.Show(ex.Message)
+                    fps_list.Protect = True
                     Exit Sub
                 End Try
 
@@ -65,6 +66,7 @@ Partial Public Class FrmSyukkaYotei
                 Catch ex As Exception
                     ' エラーメッセージを表示する
                     MessageBox.Show(ex.Message)
+                    fps_list.Protect = True
                     Exit Sub
                 End Try
         End Select
@@ -193,6 +195,7 @@ Partial Public Class FrmSyukkaYotei
 
         ' Rebuilds the date as the 1st of its month, so the 17th becomes the 1st and the holiday
         ' range starts at the month's first day.
+        Dim enddt As Date = startdt.AddDays(365)
         startdt = Date.Parse(startdt.Year.ToString & "/" & startdt.Month.ToString & "/1")
 
         Dim hol As cmn.Cls_Holiday
@@ -203,8 +206,8 @@ Partial Public Class FrmSyukkaYotei
 
         Dim w_day As String
 
-        ' 0 To 365 covers 366 days from the 1st.
-        For i As Integer = 0 To 365
+        ' The loop covers every day from the 1st through one year after the given date.
+        For i As Integer = 0 To (enddt - startdt).Days
 
             '休日名を取得
             w_day = hol.ktHolidayName(startdt.AddDays(i))
@@ -486,6 +489,7 @@ Partial Public Class FrmSyukkaYotei
                 Call ue_query_day()
 
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
 
             End Try
 
