@@ -156,8 +156,13 @@ Partial Public Class FrmSyukkaYotei
         strSql = strSql + "Order By hiduke, id"
 
         Dim connect As New OleDbConnection
-        If MSSSqlConnect(connect, True) = False Then Exit Sub
+        If MSSSqlConnect(connect, True) = False Then
+            Me.fp_list2.ResumeLayout(True)
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
 
+        Try
         Using transaction As New OleDbCommand
 
             transaction.Connection = connect
@@ -248,9 +253,9 @@ Partial Public Class FrmSyukkaYotei
 
                     Do While result.Read() 'データの読み込みができた場合
                         ' Results are ordered by date, order number and product, so one order's
-                        ' lines arrive together. Product lines are gathered until the order number
-                        ' or registration date changes.
-                        If (denno = CLng(result.Item("Denno"))) AndAlso (den_dt = CDate(result.Item("den_toroku_dt"))) Then
+                        ' lines arrive together. Product lines are gathered until the order number,
+                        ' registration date or delivery date changes.
+                        If (denno = CLng(result.Item("Denno"))) AndAlso (den_dt = CDate(result.Item("den_toroku_dt"))) AndAlso (yotei_dt = CDate(result.Item("yotei_dt"))) Then
                             val3 = val3 & vbNewLine & BlankCheckValue(result.Item("Syohin_name"), TypeS.Str) + "　×　" + result.Item("Syohin_su").ToString
                         Else
                             val3 = BlankCheckValue(result.Item("Syohin_name"), TypeS.Str) + "　×　" + result.Item("Syohin_su").ToString
@@ -285,9 +290,13 @@ Partial Public Class FrmSyukkaYotei
 
         End Using
 
+        Finally
         If connect.State = ConnectionState.Open Then
             connect.Close()
         End If
+        connect.Dispose()
+        Me.Cursor = Cursors.Default
+        End Try
 
         ' Inserting at row 1 pushes every loaded entry down one row. Row 1 becomes the count row,
         ' and the counters, which started at 1, now hold each day's entry count plus one.
