@@ -6,6 +6,7 @@ Imports GrapeCity.Win.Containers
 Partial Public Class FrmSyukkaYotei
     Inherits System.Windows.Forms.Form
     Implements cls.If_plugin
+    Private m_tips As ToolTip
     ''日付区分
     Enum EnumDtKbn
         Year = 0
@@ -70,9 +71,12 @@ Partial Public Class FrmSyukkaYotei
         my_office = New OleDb.OleDbConnection
         ' If the connection cannot be prepared, nothing is queried.
         If cmn.modMSSSql.MSSSqlConnect(my_office, True) = False Then
+            fp_list3.ResumeLayout(True)
+            Cursor = Cursors.Default
             Exit Sub
         End If
 
+        Try
         Using command As New OleDb.OleDbCommand
             command.Connection = my_office
             my_office.Open()
@@ -185,9 +189,12 @@ Partial Public Class FrmSyukkaYotei
                 End If
             End Using
         End Using
+        Finally
         If my_office.State = ConnectionState.Open Then
             my_office.Close()
         End If
+        my_office.Dispose()
+        End Try
 
         ' Inserting at index 1 pushes all entries down one row. Row 1 becomes the green count row
         ' above the list.
@@ -329,7 +336,7 @@ Partial Public Class FrmSyukkaYotei
                     Case DayOfWeek.Monday
                         mtc_cal.Selections.AddRange(SetSelectionRange(seldt, DateTime.Today.Date.AddDays(7)).ToArray)
                     Case DayOfWeek.Sunday
-                        mtc_cal.Selections.AddRange(SetSelectionRange(seldt, DateTime.Today.Date.AddDays(-7)).ToArray)
+                        mtc_cal.Selections.AddRange(SetSelectionRange(DateTime.Today.Date.AddDays(-7), seldt).ToArray)
                     Case Else
                         ' Tuesday to Saturday move back to Monday of the current week. Wednesday
                         ' is DayOfWeek 3, so AddDays(-2).
@@ -517,6 +524,8 @@ Partial Public Class FrmSyukkaYotei
                     End If
                 End If
 
+                If m_tips IsNot Nothing Then m_tips.Dispose()
+                m_tips = tips
                 tips.Show(mess, fp_list2)
         End Select
     End Sub
@@ -582,6 +591,8 @@ Partial Public Class FrmSyukkaYotei
                     End If
                 End If
 
+                If m_tips IsNot Nothing Then m_tips.Dispose()
+                m_tips = tips
                 tips.Show(mess, fp_list3)
         End Select
 
