@@ -335,7 +335,7 @@ Public Class FrmYoyakuDetail
                     For z As Int64 = 0 To fps_list.RowCount - 1
                         ' Matches on reserve_no and date together. VB And evaluates both
                         ' comparisons.
-                        If fps_list.Cells(z, 13).Value = tmpLlDenno And tmpLdtUketsuke = fps_list.Cells(z, 11).Value Then
+                        If Not IsDBNull(fps_list.Cells(z, 13).Value) AndAlso (fps_list.Cells(z, 13).Value = tmpLlDenno And tmpLdtUketsuke = fps_list.Cells(z, 11).Value) Then
                             fps_list.ActiveRowIndex = z
                             fp_list.SetViewportTopRow(0, CInt(z))
                             Exit For
