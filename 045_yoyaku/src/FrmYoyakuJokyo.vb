@@ -53,6 +53,7 @@ Public Class FrmYoyakuJokyo
         '開始日/終了日取得
         idt_s = frm.idt_dts
         idt_e = frm.idt_dte
+        frm.Dispose()
 
         'データ取得・表示
         ue_retrieve()
