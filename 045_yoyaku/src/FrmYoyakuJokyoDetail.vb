@@ -45,11 +45,11 @@ Public Class FrmYoyakuJokyoDetail
 
     Private Sub FrmYoyakuJokyoDetail_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Dim ret As DialogResult
-        ' Closing goes ahead whatever ue_update returns.
+        ' Closing is cancelled when ue_update returns False.
         If mod_flg = True Then
             ret = MessageBox.Show("表示されているデータには変更が加えられています。保存しますか？", "保存の確認", MessageBoxButtons.YesNo, MessageBoxIcon.None, MessageBoxDefaultButton.Button2)
             If ret = DialogResult.Yes Then
-                ue_update()
+                If ue_update() = False Then e.Cancel = True
             End If
         End If
     End Sub
@@ -441,7 +441,8 @@ Public Class FrmYoyakuJokyoDetail
     End Sub
 
     Private Sub cb_on_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_on.Click
-        For i As Integer = 0 To fps_list.RowCount - 1
+        mod_flg = True
+        For i As Integer = 0 To fps_list.RowCount - 2
             ' Every row is flagged, so the next save writes every date.
             fps_list.Cells(i, 12).Value = True
             fps_list.Cells(i, 13).Value = idt_date
@@ -450,7 +451,8 @@ Public Class FrmYoyakuJokyoDetail
     End Sub
 
     Private Sub cb_off_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_off.Click
-        For i As Integer = 0 To fps_list.RowCount - 1
+        mod_flg = True
+        For i As Integer = 0 To fps_list.RowCount - 2
             fps_list.Cells(i, 12).Value = False
             fps_list.Cells(i, 13).Value = Nothing
             fps_list.Cells(i, 15).Value = 1
@@ -543,6 +545,10 @@ Public Class FrmYoyakuJokyoDetail
 
         Catch ex As Exception
             transaction.Rollback()
+            If connection.State = ConnectionState.Open Then connection.Close()
+            connection.Dispose()
+            f_progress.Close()
+            f_progress.Dispose()
             MessageBox.Show(ex.Message)
             Return False
         Finally
@@ -567,6 +573,7 @@ Public Class FrmYoyakuJokyoDetail
         ' The picked date becomes the default for later ticks.
         idt_date = dt
         fps_list.Cells(fps_list.ActiveRowIndex, 15).Value = 1
+        mod_flg = True
     End Sub
 
     Private Sub fp_list_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles fp_list.CellClick
