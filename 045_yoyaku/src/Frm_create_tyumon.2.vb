@@ -91,6 +91,7 @@ Partial Public Class Frm_create_tyumon
             Exit Sub
         End If
 
+        Try
         Using sqlcmd As New OleDbCommand()
 
             sqlcmd.Connection = MySqlConnection
@@ -265,6 +266,7 @@ Partial Public Class Frm_create_tyumon
             End Using
         End Using
 
+        Finally
         '接続が開いていたら閉じる
         If MySqlConnection.State = ConnectionState.Open Then
             MySqlConnection.Close()
@@ -273,6 +275,7 @@ Partial Public Class Frm_create_tyumon
         End If
 
         Cursor = Cursors.Default
+        End Try
 
     End Sub
 
@@ -700,6 +703,7 @@ Partial Public Class Frm_create_tyumon
                 ' On the last cell of the last row the position stays where it is, and on the last
                 ' column it wraps to column 0 of the next row.
                 If MyRow = fps_list.RowCount - 1 And MyCol = column_maxNo Then
+                    Exit Sub
                 Else
                     If MyCol = column_maxNo Then
                         MyRow = MyRow + 1
@@ -714,7 +718,7 @@ Partial Public Class Frm_create_tyumon
                 'SpreadシートのCellの設定を取得
                 If fps_list.Cells(MyRow, MyCol).Locked = True Then
                     ' The handler calls itself with the same key, so the move repeats until it
-                    ' lands on an unlocked cell.
+                    ' lands on an unlocked cell or reaches the last cell.
                     Call fp_list_KeyDown(sender, e)
                 End If
 
