@@ -453,7 +453,7 @@ Partial Public Class Frm_create_tyumon
             fps_list.ActiveRowIndex = 0
             fps_list.ActiveColumnIndex = 0
             ' The grid is emptied before reading, so a list with no rows leaves it empty and the
-            ' count label unchanged.
+            ' count label at zero.
             fps_list.RowCount = 0
 
             Me.Cursor = Cursors.WaitCursor
@@ -610,16 +610,18 @@ Partial Public Class Frm_create_tyumon
 
                     fp_list.ResumeLayout(True)
 
+                Else
+                    SetSelectKensu()
                 End If
 
             End Using
 
         Finally
             If Not cmd Is Nothing Then cmd.Dispose()
+            If conn.State = ConnectionState.Open Then conn.Close()
+            fp_list.ResumeLayout(True)
+            Me.Cursor = Cursors.Default
         End Try
-
-        If conn.State = ConnectionState.Open Then conn.Close()
-        Me.Cursor = Cursors.Default
     End Sub
 
 End Class
