@@ -161,7 +161,10 @@ Public Class Frm_jrenraku
             formObj.is_coment1 = CType(Me.fps_list.Cells(e.Row, 10).Value, String)
             formObj.is_coment2 = CType(Me.fps_list.Cells(e.Row, 11).Value, String)
             formObj.is_coment3 = CType(Me.fps_list.Cells(e.Row, 12).Value, String)
-            If formObj.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+            If formObj.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
+                formObj.Dispose()
+                Exit Sub
+            End If
             Me.fps_list.Cells(e.Row, 10).Value = formObj.is_coment1
             Me.fps_list.Cells(e.Row, 11).Value = formObj.is_coment2
             Me.fps_list.Cells(e.Row, 12).Value = formObj.is_coment3
@@ -182,6 +185,7 @@ Public Class Frm_jrenraku
 
             If MySqlUpdate(sWk, True) = False Then
                 '更新時エラー
+                formObj.Dispose()
                 Exit Sub
             Else
 
@@ -226,6 +230,7 @@ Public Class Frm_jrenraku
                 frm.list_name = "Fax"
                 frm.w_title = "FAX送付イメージ"
                 frm.ShowDialog()
+                frm.Dispose()
             Else
                 Dim form As New Frm_kakunin
                 form.is_honbun = Honbun
@@ -397,7 +402,7 @@ Public Class Frm_jrenraku
         End If
 
         procform = New progressform
-        procform.Pgbar.Maximum = Me.fps_list.RowCount - 1
+        procform.Pgbar.Maximum = Math.Max(Me.fps_list.RowCount - 1, 0)
         procform.Pgbar.Minimum = 0
         procform.is_syori = "データを送信中..."
         procform.Show()
