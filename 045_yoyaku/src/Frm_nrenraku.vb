@@ -94,7 +94,7 @@ Public Class Frm_nrenraku
     ''' for every UPDATE and for getData.
     ''' </summary>
     Private Sub SpreadSet()
-        Dim dataconn As New OleDb.OleDbConnection
+        Using dataconn As New OleDb.OleDbConnection
         If Not MSSSqlConnect(dataconn, True) Then Exit Sub
         Using cmd As New OleDb.OleDbCommand
             cmd.Connection = dataconn
@@ -216,6 +216,7 @@ Public Class Frm_nrenraku
                 End If
             End Using
         End Using
+        End Using
         SetSelectKensu()
         Me.Cursor = Cursors.Default
 
@@ -231,6 +232,7 @@ Public Class Frm_nrenraku
                 wfrm.is_coment2 = fps_list.Cells(e.Row, 12).Value.ToString
                 wfrm.is_coment3 = fps_list.Cells(e.Row, 13).Value.ToString
                 If wfrm.ShowDialog = DialogResult.Cancel Then
+                    wfrm.Dispose()
                     Exit Sub
                 End If
                 fps_list.Cells(e.Row, 11).Value = wfrm.is_coment1
@@ -248,6 +250,7 @@ Public Class Frm_nrenraku
                 qstr = qstr & " and seikyu_reg_dt = '" & fps_list.Cells(e.Row, 16).Value.ToString & "'"
 
                 If Not MySqlUpdate(qstr, True) Then
+                    wfrm.Dispose()
                     Exit Sub
                 End If
                 wfrm.Dispose()
@@ -574,7 +577,7 @@ Public Class Frm_nrenraku
             Exit Sub
         End Try
         txlist = New cmn.progressform
-        txlist.Pgbar.Maximum = fps_list.RowCount - 1
+        txlist.Pgbar.Maximum = Math.Max(fps_list.RowCount - 1, 0)
         txlist.Pgbar.Minimum = 0
         txlist.is_syori = "データを送信中..."
         txlist.Show()
@@ -721,6 +724,8 @@ Public Class Frm_nrenraku
             tx.Commit()
         Catch ex As Exception
             tx.Rollback()
+            txlist.Close()
+            txlist.Dispose()
             MessageBox.Show(ex.Message)
             Exit Sub
         Finally
