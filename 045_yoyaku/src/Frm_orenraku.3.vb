@@ -69,6 +69,7 @@ Partial Public Class Frm_orenraku
             Exit Sub
         End If
 
+        Try
         cm = New OleDbCommand
         Using cm
             With cm
@@ -303,6 +304,7 @@ Partial Public Class Frm_orenraku
         ' The selected count is refreshed even when no rows were loaded.
         Call SetSelectKensu()
 
+        Finally
         ' The Using blocks dispose only the command and the reader, so the connection is closed
         ' here.
         If cn.State = ConnectionState.Open Then
@@ -310,6 +312,7 @@ Partial Public Class Frm_orenraku
         End If
 
         Me.Cursor = Cursors.Default
+        End Try
 
 
     End Sub
