@@ -301,6 +301,8 @@ Partial Public Class Frm_orenraku
 
         Finally
             If cm IsNot Nothing Then cm.Dispose()
+            If cn.State = ConnectionState.Open Then cn.Close()
+            Cursor = Cursors.Default
         End Try
 
         SetSelectKensu()
