@@ -102,12 +102,18 @@ Public Class Frm_urenraku
     ''' </summary>
     Private Sub SpreadSet()
 
+        If txt_uketuke.Text <> "" AndAlso Not IsNumeric(txt_uketuke.Text) Then
+            MessageBox.Show("受付番号は数値で入力してください。")
+            Exit Sub
+        End If
+
         Dim cn As New OleDbConnection
         If MSSSqlConnect(cn, True) = False Then
 
             Exit Sub
         End If
 
+        Try
         Using cm As New OleDbCommand
             With cm
                 .Connection = cn
@@ -196,6 +202,9 @@ Public Class Frm_urenraku
                 End Using
             End With
         End Using
+        Finally
+            cn.Dispose()
+        End Try
         fp_list.ResumeLayout(True)
         SetSelectKensu()
         Cursor = Cursors.Default
@@ -209,6 +218,7 @@ Public Class Frm_urenraku
                 fcoment.is_coment3 = Me.fps_list.Cells(e.Row, 12).Value
                 ' Cancel leaves both the sheet and Buy unchanged.
                 If fcoment.ShowDialog = Windows.Forms.DialogResult.Cancel Then
+                    fcoment.Dispose()
                     Exit Sub
                 End If
 
@@ -228,6 +238,7 @@ Public Class Frm_urenraku
                 sql = sql & " and den_toroku_dt = '" & Me.fps_list.Cells(e.Row, 15).Value.ToString & "'"
                 sql = sql & "  "
                 If MySqlUpdate(sql, True) = False Then
+                    fcoment.Dispose()
                     Exit Sub
                 End If
 
@@ -416,7 +427,7 @@ Public Class Frm_urenraku
 
         'プログレスバー
         Dim frmp As New progressform
-        frmp.Pgbar.Maximum = fps_list.RowCount - 1
+        frmp.Pgbar.Maximum = Math.Max(fps_list.RowCount - 1, 0)
         frmp.Pgbar.Minimum = 0
         'プログレスバー
         frmp.is_syori = "データを送信中..."
@@ -581,6 +592,8 @@ Public Class Frm_urenraku
 
         Catch ex As Exception
             tx.Rollback()
+            frmp.Close()
+            frmp.Dispose()
             MessageBox.Show(ex.Message)
             Exit Sub
         Finally
@@ -698,7 +711,8 @@ Public Class Frm_urenraku
         sql = sql & "t_weborder_h.todokepref as todokesaki_add1, t_weborder_h.todokeadd1 as todokesaki_add2, " & vbCrLf
         sql = sql & "t_weborder_h.todokeadd2 as todokesaki_add3, t_weborder_h.todokeadd3 as todokesaki_name2, " & vbCrLf
         sql = sql & "Buy.ucomment1 as comment1, Buy.ucomment2 as comment2, Buy.ucomment3 as comment3 FROM t_weborder_h, Buy " & vbCrLf
-        sql = sql & "WHERE t_weborder_h.Denno = Buy.Denno and t_weborder_h.den_toroku_dt = Buy.den_toroku_dt and " & vbCrLf
+        sql = sql & "WHERE t_weborder_h.company_cd = Buy.company_cd and t_weborder_h.Denno = Buy.Denno and t_weborder_h.den_toroku_dt = Buy.den_toroku_dt and " & vbCrLf
+        sql = sql & "Buy.company_cd = '" & ClsGloval.gs_company & "' and " & vbCrLf
         sql = sql & "Buy.Denno = " & resno & " and Buy.den_toroku_dt = '" & dendt.ToString("yyyy/MM/dd")
         sql = sql & "' "
 
