@@ -206,6 +206,9 @@ Public Class FrmtestMail
 
         ' The button list can be built twice in a row (by the index change event and by the direct
         ' call), so it is cleared first to avoid duplicate buttons.
+        For i As Integer = flp_button.Controls.Count - 1 To 0 Step -1
+            flp_button.Controls(i).Dispose()
+        Next
         flp_button.Controls.Clear()
         Dim ls_Sql As String = ""
         ls_Sql = "SELECT ID, button_name, replace_char, bunrui_name, test_replace FROM m_hinagata"
@@ -344,6 +347,7 @@ Public Class FrmtestMail
         li_form.ShowDialog()
 
         If li_form.ib_rt = False Then
+            li_form.Dispose()
             Return
         End If
         ue_query(li_form.il_id)
