@@ -39,7 +39,7 @@ Public Class FrmtestMail_nyukin
     Private Function ue_replace() As String
 
         Dim ls_text As String = rt_honbun.Text
-        For i As Integer = 0 To arr_repchar.Count - 1
+        For Each i As Integer In Enumerable.Range(0, arr_repchar.Count).OrderByDescending(Function(k) arr_repchar(k).Length)
             ' Each token 【name】 becomes the pattern 【[^】]*name[^【]*】, so text written inside the
             ' brackets around the name also matches. Example: token 【A】 with sample "x" turns
             ' "【(A)】" into "(x)"; the name is swapped and the brackets are dropped.
@@ -182,6 +182,9 @@ Public Class FrmtestMail_nyukin
         Next
     End Sub
     Private Sub Createcmb_syubutton()
+        Do While flp_button.Controls.Count > 0
+            flp_button.Controls(0).Dispose()
+        Loop
         flp_button.Controls.Clear()
         Dim ls_sql As String = ""
 
@@ -332,6 +335,7 @@ Public Class FrmtestMail_nyukin
         frmSe.is_kbn = is_kbn
         frmSe.ShowDialog()
         If frmSe.ib_rt = False Then
+            frmSe.Dispose()
             Return
         End If
         ue_query(CStr(frmSe.il_id))
@@ -345,7 +349,7 @@ Public Class FrmtestMail_nyukin
         Dim ls_sql As String = ""
 
         ls_sql = "SELECT [kbn]"
-        ls_sql &= ",[id] ,[nyukin_cd] ,[kenmei] ,[honbun], hinagata_name FROM [t_mail_hinagata]"
+        ls_sql &= ",[id] ,[nyukin_cd] ,[kenmei] ,[honbun], hinagata_name, emailadd FROM [t_mail_hinagata]"
         ls_sql &= " Where id = '" & id & "' ORDER BY ID"
 
         Dim ds As New DataSet
@@ -357,6 +361,7 @@ Public Class FrmtestMail_nyukin
             txt_kenmei.Text = dr("kenmei").ToString
             rt_honbun.Text = dr("honbun").ToString
             txt_hinagata.Text = dr("hinagata_name").ToString
+            txt_mail.Text = dr("emailadd").ToString
 
             ' A stored code that is no longer in the company's list falls back to the first
             ' payment method.
