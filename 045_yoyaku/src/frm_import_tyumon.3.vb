@@ -85,8 +85,8 @@ Partial Class frm_import_tyumon
             ' 1 and the sheet is picked up again below.
             spd.Sheets.Add(fps_sheet)
             Try
-                ' Rows are split on CR, columns on commas, and double quotes enclose fields.
-                fps_sheet.LoadTextFile(Me.ofd_select.FileName, True, FarPoint.Win.Spread.Model.IncludeHeaders.None, vbCr, ",", """")
+                ' Rows are split on CR LF, columns on commas, and double quotes enclose fields.
+                fps_sheet.LoadTextFile(Me.ofd_select.FileName, True, FarPoint.Win.Spread.Model.IncludeHeaders.None, vbCrLf, ",", """")
 
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
