@@ -121,11 +121,13 @@ Partial Public Class frm_import_tyumon
 
         'お客様Noの更新・取得()
         If f_get_denno("ok", "ok", "お客様番号", rec_no, gs_company, "2", con, tx) = False Then
+            cls_cust.Dispose()
             Return False
         End If
 
         '   お客様マスタ登録
         If Not cls_cust.InsertCustomer(rec_no, gs_company, gs_inidenpyo, con, tx) Then
+            cls_cust.Dispose()
             Return False
         End If
         cls_cust.Dispose()
