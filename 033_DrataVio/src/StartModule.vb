@@ -1637,6 +1637,7 @@ Public Class StartModule
             ' The commit is reached only after every key has been updated without a failure
             ' return.
             Tran.Commit()
+            Return True
 
         Catch ex As Exception
             ' Any exception undoes everything written in this call, including the set-based
