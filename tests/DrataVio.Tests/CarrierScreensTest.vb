@@ -104,6 +104,30 @@ Public Class CarrierScreensTest
     End Sub
 
     <Fact>
+    Public Sub AJapanPostSortingFileWithAShortLineLeavesTheLoadedMasterInPlace()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "ypri-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim messages = Dialogs.CollectMessages()
+        Try
+            For Each lines In {({"019200001      123456".PadRight(40)}), ({"019200001      123456"})}
+                IO.File.WriteAllLines(folder & "\ZIPSIWAKE.TXT", lines, System.Text.Encoding.GetEncoding(932))
+                Using form As New DrataVio.Frm_import_siwake_ypri
+                    form.Show()
+                    Find(Of TextBox)(form, "txt_zip").Text = folder
+                    Find(Of Button)(form, "cb_exec").PerformClick()
+                End Using
+            Next
+
+            Assert.Contains(messages, Function(m) m.StartsWith("ファイルの長さが違います。"))
+            Using siwake As New DrataVio.Cls_siwake
+                Assert.True(siwake.SearchKey("9200001", "160"))
+            End Using
+        Finally
+            Db.Exec("DELETE FROM Shiwake_ypri")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub JapanPostSettingsAreSavedWithTheReceivingOffice()
         Dim fix = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "fixyprint.xml")
         NewCompany("YK1")

@@ -111,4 +111,26 @@ Public Class ServicesTest
         Assert.Contains(messages, Function(m) m.StartsWith("ファイルの長さが違います。"))
     End Sub
 
+    <Fact>
+    Public Sub ASortingFileWithAWrongLineLeavesTheLoadedMasterInPlace()
+        Dim good = IO.Path.Combine(IO.Path.GetTempPath(), "siwake-good.TXT")
+        IO.File.WriteAllLines(good, {"1000001       0123456", "5300001       0987654"}, System.Text.Encoding.GetEncoding(932))
+        ' The same file saved with a blank last line.
+        Dim bad = IO.Path.Combine(IO.Path.GetTempPath(), "siwake-blank.TXT")
+        IO.File.WriteAllText(bad, "1000001       0123456" & vbCrLf & vbCrLf, System.Text.Encoding.GetEncoding(932))
+        Dim messages = Dialogs.CollectMessages()
+
+        For Each file In {good, bad}
+            Using form As New DrataVio.Frm_import_siwake
+                form.Show()
+                Find(Of RadioButton)(form, "rb_zipeasy").Checked = True
+                Find(Of TextBox)(form, "txt_zipeasy").Text = file
+                Find(Of Button)(form, "cb_exec").PerformClick()
+            End Using
+        Next
+
+        Assert.Contains(messages, Function(m) m.StartsWith("ファイルの長さが違います。"))
+        Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM Shiwake")))
+    End Sub
+
 End Class
