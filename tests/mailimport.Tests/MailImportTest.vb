@@ -290,6 +290,42 @@ Public Class MailImportTest
         Assert.Equal("1", Db.Scalar("SELECT imp_flg FROM amazon_report WHERE report_id = 'R100'").ToString)
     End Sub
 
+    <Fact>
+    Public Sub AReportListedAgainOnALaterRunIsStoredOnce()
+        Db.Exec("UPDATE m_company SET amazon_autoflg = '1', sellerId = 'SELLER3', marketplaceId = 'MKT1', accessKeyId = 'KEY1', secretAccessKey = 'SECRET1' WHERE company_cd = '001'")
+        Db.Exec("DELETE FROM amazon_report")
+        For Each m In {({"irai_name", "buyer-name"}), ({"irai_zip", "bill-postal-code"}), ({"todoke_name", "recipient-name"}), ({"todoke_zip", "ship-postal-code"}),
+                       ({"syohin_name", "product-name"}), ({"syohin_su", "quantity-purchased"})}
+            Db.Exec("INSERT INTO t_import_mail (col_name, kotei_flg, item_name, kotei_val, company_cd, maifilter) VALUES (@p0, '0', @p1, '', '001', 'Amazon')", m(0), m(1))
+        Next
+        Db.Exec("INSERT INTO t_import_mail (col_name, kotei_flg, item_name, kotei_val, company_cd, maifilter) VALUES ('dentype', '1', '', '1', '001', 'Amazon')")
+        Dim folder = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "amazon_mws", "SELLER3")
+        If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
+        IO.Directory.CreateDirectory(folder)
+        Dim head = "order-id	purchase-date	buyer-name	buyer-phone-number	bill-postal-code	bill-state	bill-city	bill-address-1	bill-address-2	bill-address-3	" &
+            "recipient-name	ship-phone-number	ship-postal-code	ship-state	ship-city	ship-address-1	ship-address-2	ship-address-3	sku	product-name	" &
+            "item-price	quantity-purchased	shipping-price	gift-wrap-price	gift-wrap-type	gift-message-text	scheduled-delivery-start-date	scheduled-delivery-end-date"
+        Dim filter = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "AmazonFilter.dll")
+        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "filters", "AmazonFilter.dll"), filter, True)
+        Dialogs.CollectMessages()
+        Try
+            ' The first run takes R300 and acknowledges it; R301 comes later and stays unacknowledged, so the
+            ' marketplace lists it again on the third run.
+            For Each report In {"R300", "R301", ""}
+                If report <> "" Then IO.File.WriteAllText(IO.Path.Combine(folder, report & ".txt"),
+                    head & vbCrLf & String.Join(vbTab, {"250-1234567-0000" & report.Substring(1), "2026-01-05T01:02:03+00:00", "佐藤 花子", "0311112222", "1000001", "東京都", "千代田区", "千代田1-1", "", "",
+                    "鈴木 一郎", "0633334444", "5300001", "大阪府", "大阪市北区", "梅田1-1", "", "", "A-1", "りんご5kg", "6000", "2", "0", "0", "", "", "", ""}) & vbCrLf, Text.Encoding.GetEncoding(932))
+                Using form = OpenImport()
+                    Find(Of Button)(form, "cb_exe").PerformClick()
+                End Using
+            Next
+        Finally
+            IO.File.Delete(filter)
+        End Try
+        Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM amazon_report WHERE report_id = 'R301'")))
+        Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM MailData WHERE mailid = '250-1234567-0000301'")))
+    End Sub
+
     Private Shared Function PdfSince(started As Date) As String
         Dim dirs = {IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "/var/spool/cups-pdf/ANONYMOUS"}
         For i = 1 To 300
