@@ -172,6 +172,32 @@ Public Class MailImportTest
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AFixedAmountIsTheFixedProductsPriceTimesTheFixedQuantity()
+        Db.Exec("IF NOT EXISTS (SELECT * FROM m_syohin WHERE company_cd = '001' AND syohin_cd = 'MI52') INSERT INTO m_syohin (company_cd, syohin_cd, syohin_name, tanka) VALUES ('001', 'MI52', N'なし', 500)")
+        Dialogs.CollectMessages()
+        Dim g As New cls.Cls_GlovalValiable
+        g.gs_company = "001"
+        Using form As New mailimport.Frm_import_mail
+            form.SetValue(g)
+            form.Show()
+            Dim sheet = Find(Of FarPoint.Win.Spread.FpSpread)(form, "fps_import").ActiveSheet
+            ' As the grid does on a click: the cell takes the value, then the screen's handler runs.
+            Dim pick = Sub(col As String, value As Object, handler As String)
+                           sheet.Cells(RowOf(sheet, col), 0).Value = value
+                           form.GetType().GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+                               Invoke(form, {form, New FarPoint.Win.Spread.EditorNotifyEventArgs(Nothing, Nothing, RowOf(sheet, col), 0)})
+                       End Sub
+            pick("syohin_cd", True, "fps_import_ButtonClicked")
+            sheet.Cells(RowOf(sheet, "syohin_cd"), 2).Value = "MI52"
+            pick("syohin_su", True, "fps_import_ButtonClicked")
+            sheet.Cells(RowOf(sheet, "syohin_su"), 2).Value = "3"
+            ' 固定値を利用
+            pick("syohin_amount", 2, "fps_import_ComboSelChange")
+            Assert.Equal(1500D, CDec(sheet.Cells(RowOf(sheet, "syohin_amount"), 2).Value))
+        End Using
+    End Sub
+
     Private Shared Function RowOf(sheet As FarPoint.Win.Spread.SheetView, col As String) As Integer
         For r = 0 To sheet.RowCount - 1
             If CStr(sheet.Cells(r, 6).Value) = col Then Return r
