@@ -174,7 +174,7 @@ Namespace Ds_mitumoriTableAdapters
                 " ISNULL" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "((SELECT            SUM(maed.amount + tax) AS kingaku" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "FROM              t_jutyu_h AS mae INNER JOIN" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
-                "t_jutyu_d AS maed ON maed.company_cd = mae.company_cd AND maed.jutyu_no = mae.jutyu_no AND " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
+                "(SELECT company_cd, jutyu_no, jutyu_reg_dt, SUM(amount) AS amount FROM t_jutyu_d GROUP BY company_cd, jutyu_no, jutyu_reg_dt) AS maed ON maed.company_cd = mae.company_cd AND maed.jutyu_no = mae.jutyu_no AND " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "maed.jutyu_reg_dt = mae.jutyu_reg_dt" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "WHERE             (mae.company_cd = temp_1.company_cd) AND " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "(mae.Customer_id = temp_1.Customer_id) AND " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
@@ -183,7 +183,7 @@ Namespace Ds_mitumoriTableAdapters
                 " ISNULL" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "((SELECT            SUM(t_jutyu_d_12.amount + tax) AS kingaku" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "FROM              t_jutyu_h AS t_jutyu_h_14 INNER JOIN" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
-                "t_jutyu_d AS t_jutyu_d_12 ON t_jutyu_h_14.company_cd = t_jutyu_d_12.company_cd AND t_jutyu_h_14.jutyu_no = t_jutyu_d_12.jutyu_no AND " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
+                "(SELECT company_cd, jutyu_no, jutyu_reg_dt, SUM(amount) AS amount FROM t_jutyu_d GROUP BY company_cd, jutyu_no, jutyu_reg_dt) AS t_jutyu_d_12 ON t_jutyu_h_14.company_cd = t_jutyu_d_12.company_cd AND t_jutyu_h_14.jutyu_no = t_jutyu_d_12.jutyu_no AND " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "t_jutyu_h_14.jutyu_reg_dt = t_jutyu_d_12.jutyu_reg_dt" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "WHERE             (t_jutyu_h_14.company_cd = temp_1.company_cd) AND (t_jutyu_h_14.Customer_id = temp_1.Customer_id) AND (t_jutyu_h_14.seikyu_print_flg = '1') AND " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "(t_jutyu_h_14.seikyu_dt BETWEEN DATEADD(month, 0, @dt_s) AND DATEADD(day, - DAY(DATEADD(month, 0, @dt_s)), DATEADD(month, 1, DATEADD(month, " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
@@ -192,7 +192,7 @@ Namespace Ds_mitumoriTableAdapters
                 "ISNULL" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "((SELECT            SUM(t_jutyu_d_11.amount + tax) AS kingaku" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "FROM              t_jutyu_h AS t_jutyu_h_13 INNER JOIN" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
-                "t_jutyu_d AS t_jutyu_d_11 ON t_jutyu_h_13.company_cd = t_jutyu_d_11.company_cd AND t_jutyu_h_13.jutyu_no = t_jutyu_d_11.jutyu_no AND " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
+                "(SELECT company_cd, jutyu_no, jutyu_reg_dt, SUM(amount) AS amount FROM t_jutyu_d GROUP BY company_cd, jutyu_no, jutyu_reg_dt) AS t_jutyu_d_11 ON t_jutyu_h_13.company_cd = t_jutyu_d_11.company_cd AND t_jutyu_h_13.jutyu_no = t_jutyu_d_11.jutyu_no AND " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "t_jutyu_h_13.jutyu_reg_dt = t_jutyu_d_11.jutyu_reg_dt" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "WHERE             (t_jutyu_h_13.company_cd = temp_1.company_cd) AND (t_jutyu_h_13.Customer_id = temp_1.Customer_id) AND (t_jutyu_h_13.seikyu_print_flg = '1') AND " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "(t_jutyu_h_13.seikyu_dt BETWEEN DATEADD(month, 1, @dt_s) AND DATEADD(day, - DAY(DATEADD(month, 1, @dt_s)), DATEADD(month, 1, DATEADD(month, " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
@@ -201,7 +201,7 @@ Namespace Ds_mitumoriTableAdapters
                 "ISNULL" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "((SELECT            SUM(t_jutyu_d_10.amount + tax) AS kingaku" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "FROM              t_jutyu_h AS t_jutyu_h_12 INNER JOIN" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
-                "t_jutyu_d AS t_jutyu_d_10 ON t_jutyu_h_12.company_cd = t_jutyu_d_10.company_cd AND t_jutyu_h_12.jutyu_no = t_jutyu_d_10.jutyu_no AND " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
+                "(SELECT company_cd, jutyu_no, jutyu_reg_dt, SUM(amount) AS amount FROM t_jutyu_d GROUP BY company_cd, jutyu_no, jutyu_reg_dt) AS t_jutyu_d_10 ON t_jutyu_h_12.company_cd = t_jutyu_d_10.company_cd AND t_jutyu_h_12.jutyu_no = t_jutyu_d_10.jutyu_no AND " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "t_jutyu_h_12.jutyu_reg_dt = t_jutyu_d_10.jutyu_reg_dt" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "WHERE             (t_jutyu_h_12.company_cd = temp_1.company_cd) AND (t_jutyu_h_12.Customer_id = temp_1.Customer_id) AND (t_jutyu_h_12.seikyu_print_flg = '1') AND " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "(t_jutyu_h_12.seikyu_dt BETWEEN DATEADD(month, 2, @dt_s) AND DATEADD(day, - DAY(DATEADD(month, 2, @dt_s)), DATEADD(month, 1, DATEADD(month, " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
@@ -210,7 +210,7 @@ Namespace Ds_mitumoriTableAdapters
                 "ISNULL" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "((SELECT            SUM(t_jutyu_d_9.amount + tax) AS kingaku" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "FROM              t_jutyu_h AS t_jutyu_h_11 INNER JOIN" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
-                "t_jutyu_d AS t_jutyu_d_9 ON t_jutyu_h_11.company_cd = t_jutyu_d_9.company_cd AND t_jutyu_h_11.jutyu_no = t_jutyu_d_9.jutyu_no AND " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
+                "(SELECT company_cd, jutyu_no, jutyu_reg_dt, SUM(amount) AS amount FROM t_jutyu_d GROUP BY company_cd, jutyu_no, jutyu_reg_dt) AS t_jutyu_d_9 ON t_jutyu_h_11.company_cd = t_jutyu_d_9.company_cd AND t_jutyu_h_11.jutyu_no = t_jutyu_d_9.jutyu_no AND " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "t_jutyu_h_11.jutyu_reg_dt = t_jutyu_d_9.jutyu_reg_dt" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "WHERE             (t_jutyu_h_11.company_cd = temp_1.company_cd) AND (t_jutyu_h_11.Customer_id = temp_1.Customer_id) AND (t_jutyu_h_11.seikyu_print_flg = '1') AND " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "(t_jutyu_h_11.seikyu_dt BETWEEN DATEADD(month, 3, @dt_s) AND DATEADD(day, - DAY(DATEADD(month, 3, @dt_s)), DATEADD(month, 1, DATEADD(month, " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
@@ -219,7 +219,7 @@ Namespace Ds_mitumoriTableAdapters
                 "ISNULL" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "((SELECT            SUM(t_jutyu_d_8.amount + tax) AS kingaku" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "FROM              t_jutyu_h AS t_jutyu_h_10 INNER JOIN" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
-                "t_jutyu_d AS t_jutyu_d_8 ON t_jutyu_h_10.company_cd = t_jutyu_d_8.company_cd AND" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
+                "(SELECT company_cd, jutyu_no, jutyu_reg_dt, SUM(amount) AS amount FROM t_jutyu_d GROUP BY company_cd, jutyu_no, jutyu_reg_dt) AS t_jutyu_d_8 ON t_jutyu_h_10.company_cd = t_jutyu_d_8.company_cd AND" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 " t_jutyu_h_10.jutyu_no = t_jutyu_d_8.jutyu_no AND " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "t_jutyu_h_10.jutyu_reg_dt = t_jutyu_d_8.jutyu_reg_dt" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "WHERE             (t_jutyu_h_10.company_cd = temp_1.company_cd) AND" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
@@ -232,7 +232,7 @@ Namespace Ds_mitumoriTableAdapters
                 " ISNULL" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "((SELECT            SUM(t_jutyu_d_7.amount + tax) AS kingaku" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "FROM              t_jutyu_h AS t_jutyu_h_9 INNER JOIN" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
-                "t_jutyu_d AS t_jutyu_d_7 ON t_jutyu_h_9.company_cd = t_jutyu_d_7.company_cd AND t_jutyu_h_9.jutyu_no = t_jutyu_d_7.jutyu_no AND " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
+                "(SELECT company_cd, jutyu_no, jutyu_reg_dt, SUM(amount) AS amount FROM t_jutyu_d GROUP BY company_cd, jutyu_no, jutyu_reg_dt) AS t_jutyu_d_7 ON t_jutyu_h_9.company_cd = t_jutyu_d_7.company_cd AND t_jutyu_h_9.jutyu_no = t_jutyu_d_7.jutyu_no AND " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "t_jutyu_h_9.jutyu_reg_dt = t_jutyu_d_7.jutyu_reg_dt" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "WHERE             (t_jutyu_h_9.company_cd = temp_1.company_cd) AND (t_jutyu_h_9.Customer_id = temp_1.Customer_id) AND (t_jutyu_h_9.seikyu_print_flg = '1') AND " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
                 "(t_jutyu_h_9.seikyu_dt BETWEEN DATEADD(month, 5, @dt_s) AND DATEADD(day, - DAY(DATEADD(month, 5, @dt_s)), DATEADD(month, 1, DATEADD(month, 5, " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
