@@ -283,6 +283,7 @@ Partial Public Class Frm_Menu
     Private Sub cbo_company_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbo_company.SelectedIndexChanged
 
         ' This relies on ListCompany and the combo items staying index-aligned.
+        If cbo_company.SelectedIndex < 0 Then Exit Sub
         ClsGloval.gs_company = ListCompany(cbo_company.SelectedIndex)
 
         '請求確定・未確定フラグセット
