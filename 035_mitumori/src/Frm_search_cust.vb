@@ -465,6 +465,7 @@ Public Class Frm_search_cust
             Exit Sub
         End If
 
+        Try
         Using command As OleDbCommand = New OleDbCommand()
             command.Connection = cn
             cn.Open()
@@ -571,12 +572,15 @@ Public Class Frm_search_cust
                 Me.lbl_kensu.Text = rowcnt.ToString
             End Using
         End Using
+        Finally
 
         If cn.State = ConnectionState.Open Then
             cn.Close()
         End If
+        cn.Dispose()
 
         Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 
