@@ -510,6 +510,7 @@ Public Class Frm_search_cust
             Exit Sub
         End If
 
+        Try
         Using cm As New OleDbCommand
             cm.Connection = cn
             cn.Open()
@@ -602,8 +603,11 @@ Public Class Frm_search_cust
                 End If
             End Using
         End Using
+        Finally
         If cn.State = ConnectionState.Open Then cn.Close()
+        cn.Dispose()
         Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 
