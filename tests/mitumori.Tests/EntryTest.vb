@@ -166,4 +166,43 @@ Public Class EntryTest
         Assert.Equal("1", h.Rows(0)("nyukin_kakutei_flg").ToString)
     End Sub
 
+    <Fact>
+    Public Sub UninvoicedListCountsAnOrdersTaxOnce()
+        EstimateTest.Company("894")
+        Dim regdt = New Date(2024, 10, 1, 9, 0, 0)
+        EstimateTest.Order("894", 1, regdt, "0", 1000)
+        Db.Exec("INSERT INTO t_jutyu_d (company_cd, jutyu_no, jutyu_reg_dt, row_no, sort_no, syohin_name, suryo, tanka, amount) VALUES ('894', 1, @p0, 2, 2, '品', 1, 2000, 2000)", regdt)
+        Db.Exec("UPDATE t_jutyu_h SET tax = 300 WHERE company_cd = '894'")
+        Using list = Open(Of mitumori.Frm_miseikyu_itiran)("894")
+            Dim sheet = EstimateTest.Find(Of FpSpread)(list, "fp_list").ActiveSheet
+            ' The order, its customer's subtotal and the grand total: 1,000 + 2,000 + tax 300 each.
+            Assert.Equal(3, sheet.RowCount)
+            For r = 0 To 2
+                Assert.Equal(3300D, CDec(sheet.Cells(r, 4).Value))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CopiedEstimateIsSavedAsANewOne()
+        EstimateTest.Company("898")
+        EstimateTest.Estimate("898", 2, New Date(2024, 3, 2, 9, 0, 0), 800)
+        Db.Exec("UPDATE t_mitumori_h SET teisyutu_dt = reg_dt, yukoukigen = reg_dt WHERE company_cd = '898'")
+        Db.Exec("INSERT INTO m_ctrl (ctrl_id, ctrl_number, ctrl_kbn, company_cd) VALUES ('mi', 10, 'mi', '898')")
+        Dim messages = Dialogs.CollectMessages()
+        Using frm = Open(Of mitumori.Frm_mitumori)("898")
+            WhenShown("Frm_search_mitumori", Sub(search)
+                                                 EstimateTest.Find(Of CheckBox)(search, "ckb_copy").Checked = True
+                                                 Dim list = EstimateTest.Find(Of DataGridView)(search, "dgv_list")
+                                                 list.CurrentCell = list.Rows(0).Cells(0)
+                                                 Press(search, "cb_ok")
+                                             End Sub)
+            Press(frm, "cb_query")
+            Press(frm, "cb_update")
+        End Using
+        ' Saved unchanged, the copy is stored under the company's next number beside the original.
+        Assert.Equal(2, CInt(Db.Scalar("SELECT COUNT(*) FROM t_mitumori_h WHERE company_cd = '898'")))
+        Assert.Equal(800, CInt(Db.Scalar("SELECT SUM(amount) FROM t_mitumori_d WHERE company_cd = '898' AND mitumori_no = 11")))
+    End Sub
+
 End Class

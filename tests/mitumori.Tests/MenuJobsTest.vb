@@ -133,4 +133,27 @@ Public Class MenuJobsTest
         Next
     End Sub
 
+    <Fact>
+    Public Sub MonthlyPlansCountAnOrdersTaxOnce()
+        EstimateTest.Company("891")
+        Dim regdt = New Date(2024, 11, 20, 9, 0, 0)
+        EstimateTest.Order("891", 1, regdt, "0", 1000)
+        Db.Exec("INSERT INTO t_jutyu_d (company_cd, jutyu_no, jutyu_reg_dt, row_no, sort_no, syohin_name, suryo, tanka, amount) VALUES ('891', 1, @p0, 2, 2, '品', 1, 2000, 2000)", regdt)
+        Db.Exec("UPDATE t_jutyu_h SET tax = 300, seikyu_yotei_dt = '2024-12-10', nyukin_yotei_dt = '2025-01-31', seikyu_print_flg = '1' WHERE company_cd = '891'")
+        EstimateTest.Estimate("891", 1, regdt, 1000, 2000)
+        Db.Exec("UPDATE t_mitumori_h SET tax = 300 WHERE company_cd = '891'")
+        For Each list In {("TukiSeikyuYotei", "請求予定", "tuki2"), ("TukiSeikyuYotei", "請求", "tuki1"), ("TukiNyukinYotei", Nothing, "tuki3"),
+                          ("TukiJisseki", "請求", "tuki1"), ("TukiJutyuItiran", "見積", "tuki1"), ("TukiJutyuItiran", "受注", "tuki1")}
+            Using frm = EstimateTest.Preview(Of mitumori.Frm_Preview)("891", list.Item1)
+                frm.idt_s = New Date(2024, 11, 1)
+                frm.Show()
+                Application.DoEvents()
+                Dim table = If(list.Item1 = "TukiJisseki", frm.ds.jisseki, frm.ds.Tables(list.Item1))
+                Dim row = table.Rows.Cast(Of DataRow).First(Function(r) r("Customer_name").ToString = "山田太郎" AndAlso (list.Item2 Is Nothing OrElse r("mitu").ToString = list.Item2))
+                ' Two lines of 1,000 and 2,000 and the header's tax of 300, counted once.
+                Assert.Equal(3300D, CDec(row(list.Item3)))
+            End Using
+        Next
+    End Sub
+
 End Class
