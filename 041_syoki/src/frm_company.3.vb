@@ -147,7 +147,7 @@ Partial Public Class Frm_company
         company_yubinaccount_no2 = txt_company_yubinaccount_no2.Text
 
         ' 入金
-        customer_nyukin = ListNyukin(cbo_ini_nyukin.SelectedIndex)
+        customer_nyukin = ListNyukin(Math.Max(cbo_ini_nyukin.SelectedIndex, 0))
 
         Dim paramname(34) As String
         Dim paramval(34) As String
