@@ -51,6 +51,38 @@ Public Class SyokiTest
     End Sub
 
     <Fact>
+    Public Sub CompanyClosedWithoutItsCodeStaysOpenWhenTheSaveIsRefused()
+        Dim messages = Dialogs.CollectMessages(answerYes:=True)
+        Using form As New syoki.Frm_company
+            form.SetValue(Gloval("001"))
+            form.Show()
+            Find(Of Button)(form, "cb_new").PerformClick()
+            Find(Of TextBox)(form, "txt_company_name").Text = "コードなし農園"
+            ' 保存しますか？ is answered Yes, the missing code refuses the save: the screen stays with the entry.
+            form.Close()
+            Assert.True(form.Visible)
+            Assert.Equal("コードなし農園", Find(Of TextBox)(form, "txt_company_name").Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CompanyWithoutASeasonKeepsNoneAfterANewEntryIsDropped()
+        Db.Exec("INSERT INTO m_company (company_cd, company_name) VALUES ('968', N'季節なし農園')")
+        Dim messages = Dialogs.CollectMessages(answerYes:=True)
+        Using form As New syoki.Frm_company
+            form.SetValue(Gloval("968"))
+            form.Show()
+            ' 新規作成 proposes this month as the season; 削除 drops the new entry and shows 968 again.
+            Find(Of Button)(form, "cb_new").PerformClick()
+            Find(Of Button)(form, "cb_delete").PerformClick()
+            Find(Of TextBox)(form, "txt_company_name").Text = "季節なし農園二"
+            Find(Of Button)(form, "cb_update").PerformClick()
+        End Using
+        Assert.Equal("季節なし農園二", Db.Scalar("SELECT company_name FROM m_company WHERE company_cd = '968'"))
+        Assert.True(IsDBNull(Db.Scalar("SELECT season_dt FROM m_company WHERE company_cd = '968'")))
+    End Sub
+
+    <Fact>
     Public Sub OptionSavedAndReadBack()
         Dim messages = Dialogs.CollectMessages()
         Using form As New syoki.Frm_option
