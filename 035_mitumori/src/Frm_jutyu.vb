@@ -1935,7 +1935,8 @@ Public Class Frm_jutyu
         frmCust.SetValue(ClsGloval)
 
         ' Cleared so that an empty value after the dialog means no customer was added.
-        ' AddcustomerIrai fills it through Select_Customer.
+        ' AddcustomerIrai fills it through Select_Customer; the previous code is restored otherwise.
+        Dim ls_prev_cd As String = lbl_cust_cd.Text
         lbl_cust_cd.Text = ""
         frmCust.RowStatus = EnumRowStatus.NewRow
         frmCust.ParentFrm = EnumParentFrm.Customer
@@ -1945,6 +1946,7 @@ Public Class Frm_jutyu
         frmCust.ShowDialog()
 
         If lbl_cust_cd.Text = "" Then
+            lbl_cust_cd.Text = ls_prev_cd
             Exit Sub
         End If
 
