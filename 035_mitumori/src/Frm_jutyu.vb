@@ -49,8 +49,8 @@ Public Class Frm_jutyu
     Private ListSiharai As New List(Of String)
 
     Private Sub Frm_jutyu_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Header changes come from the snapshot and grid changes from ib_modflg. e.Cancel is never
-        ' set, so the form closes whatever is answered and whatever the save returns.
+        ' Header changes come from the snapshot and grid changes from ib_modflg. The form stays
+        ' open when the save is attempted and fails.
         If Me.CheckEdit(Me.Panel2) = False Or ib_modflg = True Then
             Dim dialogresult As DialogResult = MessageBox.Show("表示されているデータには変更が加えられています。保存しますか？",
                                                                "保存の確認",
@@ -58,7 +58,9 @@ Public Class Frm_jutyu
                                                                MessageBoxIcon.None,
                                                                MessageBoxDefaultButton.Button2)
             If dialogresult = Windows.Forms.DialogResult.Yes Then
-                Call ue_update()
+                If ue_update() = False Then
+                    e.Cancel = True
+                End If
             End If
         End If
     End Sub
@@ -264,6 +266,9 @@ Public Class Frm_jutyu
         If row <= 0 Then
             row = 0
         End If
+        If row > fps_list.RowCount - 3 Then
+            row = fps_list.RowCount - 3
+        End If
 
         Call fps_list.AddRows(row, 1)
 
@@ -412,6 +417,8 @@ Public Class Frm_jutyu
 
             frm.Dispose()
 
+        Else
+            frm.Dispose()
         End If
 
     End Sub
@@ -593,6 +600,8 @@ Public Class Frm_jutyu
                 ' company and number.
                 If il_denno = Nothing Then
                     If f_get_denno("ju", "ju", "受注番号", il_denno, ClsGloval.gs_company, "2", cnRead, tran) = False Then
+                        tran.Rollback()
+                        Me.Cursor = Cursors.Default
                         Return False
                     End If
                     idt_regdt = dt_now
@@ -745,6 +754,12 @@ Public Class Frm_jutyu
                 ' they do not collide with stored rows. With no stored rows, MAX is NULL, maxrow
                 ' becomes 0 and the first new row gets 1.
                 If GetMaxRow(rowno) = False Then
+                    tran.Rollback()
+                    Me.Cursor = Cursors.Default
+                    If lbl_jutyu_no.Text = "" Then
+                        il_denno = Nothing
+                        idt_regdt = Nothing
+                    End If
                     MessageBox.Show("行番号の最大値の取得に失敗しました。")
                     Return False
                 End If
@@ -1397,6 +1412,7 @@ Public Class Frm_jutyu
                                 Dim stroriginal As String = originalval
                                 MessageBox.Show("入力された商品は登録されていません。")
                                 fps_list.Cells(.ActiveRowIndex, 1).Value = stroriginal
+                                cls.Dispose()
                                 Exit Sub
                             End If
                             cls.Dispose()
