@@ -124,6 +124,7 @@ Public Class Frm_search_jutyu_meisai
         End If
 
         Me.Cursor = Cursors.WaitCursor
+        Try
         Using cmd As New OleDbCommand
 
             cmd.Connection = MyConnection
@@ -194,14 +195,17 @@ Public Class Frm_search_jutyu_meisai
             End Using
         End Using
 
+        Finally
         ' 後始末
 
         ' リソースを解放する
         If MyConnection.State = ConnectionState.Open Then
             MyConnection.Close()
         End If
+        MyConnection.Dispose()
 
         Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 
@@ -251,6 +255,8 @@ Public Class Frm_search_jutyu_meisai
         frm.SetValue(ClsGloval)
         AddHandler frm.Select_Customer, AddressOf Select_Customer
         frm.ShowDialog()
+        RemoveHandler frm.Select_Customer, AddressOf Select_Customer
+        frm.Dispose()
     End Sub
 
     '顧客選択
