@@ -149,8 +149,8 @@ Namespace Ds_premiumTableAdapters
             Me._commandCollection = New Global.System.Data.SqlClient.SqlCommand(0) {}
             Me._commandCollection(0) = New Global.System.Data.SqlClient.SqlCommand()
             Me._commandCollection(0).Connection = Me.Connection
-            Me._commandCollection(0).CommandText = "SELECT          CAST('1900/' + DATENAME(month, hiduke) + '/' + DATENAME(day, hiduke) "& _ 
-                Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      AS datetime) AS hiduke, ISNULL(tanto, '') AS tanto, ISNULL(comment, '') "& _ 
+            Me._commandCollection(0).CommandText = "SELECT          DATEADD(month, MONTH(hiduke) - 1, DATEADD(day, DAY(hiduke) - 1, "& _ 
+                Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      CAST('19000101' AS datetime))) AS hiduke, ISNULL(tanto, '') AS tanto, ISNULL(comment, '') "& _ 
                 Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      AS comment"& _ 
                 Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"FROM            t_task"& _ 
                 Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"WHERE           (hiduke BETWEEN @dt_s AND @dt_e) AND (company_cd = @com)"& _ 
@@ -364,8 +364,8 @@ Namespace Ds_premiumTableAdapters
             Me._commandCollection = New Global.System.Data.SqlClient.SqlCommand(0) {}
             Me._commandCollection(0) = New Global.System.Data.SqlClient.SqlCommand()
             Me._commandCollection(0).Connection = Me.Connection
-            Me._commandCollection(0).CommandText = "SELECT          CAST('1900/' + DATENAME(month, hiduke) + '/' + DATENAME(day, hiduke) "& _ 
-                Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      AS datetime) AS hiduke, ISNULL(tanto, '') AS tanto, ISNULL(comment, '') "& _ 
+            Me._commandCollection(0).CommandText = "SELECT          DATEADD(month, MONTH(hiduke) - 1, DATEADD(day, DAY(hiduke) - 1, "& _ 
+                Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      CAST('19000101' AS datetime))) AS hiduke, ISNULL(tanto, '') AS tanto, ISNULL(comment, '') "& _ 
                 Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      AS comment"& _ 
                 Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"FROM            t_task"& _ 
                 Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"WHERE           (hiduke BETWEEN @dt_s AND @dt_e) AND (company_cd = @com)"& _ 
