@@ -162,14 +162,14 @@ Public Class Frm_SagyoYotei
             gs_id = fps_list.Cells(lint_cur, 5).Value.ToString
         End If
 
-        If IsNothing(fps_list.Cells(lint_cur, 0).Value) <> True Then
-            gs_hiduke = CDate(fps_list.Cells(lint_cur, 0).Value).ToString("yyyy/MM/dd")
+        If IsNothing(fps_list.Cells(lint_cur, 0).Tag) <> True Then
+            gs_hiduke = CDate(fps_list.Cells(lint_cur, 0).Tag).ToString("yyyy/MM/dd")
         End If
 
         If gs_id <> Nothing Then
             lstr_param = New String() {"", "", ""}
             lstr_value = New String() {"", "", ""}
-            ' The row is matched by id, the date shown in the grid and the current company. Rows
+            ' The row is matched by id, the date it was loaded with and the current company. Rows
             ' without an id exist only in the grid and are just removed from it.
             lstr_sql = " Delete From t_task Where id = ? and hiduke = ? and company_cd = ?"
             lstr_param(0) = "@id"
@@ -294,6 +294,7 @@ Public Class Frm_SagyoYotei
             For Each r As DataRow In ds.Tables(0).Rows
                 fps_list.AddRows(lin_cur, 1)
                 fps_list.Cells(lin_cur, 0).Value = r.Item("hiduke")
+                fps_list.Cells(lin_cur, 0).Tag = r.Item("hiduke")
                 If BlankCheckValue(r.Item("tanto"), TypeS.Str) <> "" Then
                     fps_list.Cells(lin_cur, 2).Value = BlankCheckValue(r.Item("tanto"), TypeS.Str)
                 End If
@@ -353,8 +354,8 @@ Public Class Frm_SagyoYotei
                 lstr_kanryo = "0"
             End If
 
-            lin_param = New String() {"", "", "", "", "", ""}
-            lin_value = New String() {"", "", "", "", "", ""}
+            lin_param = New String() {"", "", "", "", "", "", ""}
+            lin_value = New String() {"", "", "", "", "", "", ""}
 
             ' Any row still without an id is inserted, because ue_preupdate has already removed
             ' the untouched ones. The placeholders are positional, so the parameter order must
@@ -387,25 +388,28 @@ Public Class Frm_SagyoYotei
 
             Else
                 ' Loaded rows are written only when their column 6 flag is 1. The row is matched
-                ' by id, company and the date currently shown in the grid.
+                ' by id, company and the date it was loaded with.
                 If fps_list.Cells(lint_cur, 6).Value = 1 Then
                     lstr_sql = " Update t_task Set "
+                    lstr_sql += " hiduke = ?, "
                     lstr_sql += " tanto = ?, "
                     lstr_sql += " comment = ?, "
                     lstr_sql += " kanryo_flg = ? "
                     lstr_sql += " Where id = ? and company_cd = ? and hiduke = ?"
-                    lin_param(0) = "@tanto"
-                    lin_value(0) = lstr_tanto
-                    lin_param(1) = "@comment"
-                    lin_value(1) = lstr_comment
-                    lin_param(2) = "@kanryo_flg"
-                    lin_value(2) = lstr_kanryo
-                    lin_param(3) = "@id"
-                    lin_value(3) = lstr_id
-                    lin_param(4) = "@company_cd"
-                    lin_value(4) = ClsGloval.gs_company
-                    lin_param(5) = "@hiduke"
-                    lin_value(5) = lstr_hiduke
+                    lin_param(0) = "@hiduke"
+                    lin_value(0) = lstr_hiduke
+                    lin_param(1) = "@tanto"
+                    lin_value(1) = lstr_tanto
+                    lin_param(2) = "@comment"
+                    lin_value(2) = lstr_comment
+                    lin_param(3) = "@kanryo_flg"
+                    lin_value(3) = lstr_kanryo
+                    lin_param(4) = "@id"
+                    lin_value(4) = lstr_id
+                    lin_param(5) = "@company_cd"
+                    lin_value(5) = ClsGloval.gs_company
+                    lin_param(6) = "@hiduke_old"
+                    lin_value(6) = CDate(fps_list.Cells(lint_cur, 0).Tag).ToString("yyyy/MM/dd")
 
                     If ParmExecute(lstr_sql, lin_param, lin_value, True) = False Then
                         Exit Sub
