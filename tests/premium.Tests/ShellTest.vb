@@ -197,4 +197,63 @@ Public Class ShellTest
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ATaskMovedToAnotherDayOfTheMonthIsSavedOnThatDay()
+        Dim comment = "移動" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Db.Exec("INSERT INTO t_task (hiduke, tanto, comment, kanryo_flg, company_cd) VALUES (@p0, N'', @p1, '0', @p2)", Date.Today, comment, FirstCompany())
+        Dim moved = If(Date.Today.Day = 1, Date.Today.AddDays(1), Date.Today.AddDays(-1))
+        Dim messages As List(Of String) = Nothing
+        Dim shell = Shell2010.Start(messages)
+        Try
+            ' The calendar's month button lists the month with its date column.
+            shell.GetType().GetMethod("Uc_calender1_ue_change_task", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(shell, {"M"})
+            Dim sheet = Shell2010.Find(Of FpSpread)(shell, "fp_list").ActiveSheet
+            Dim row = Enumerable.Range(0, sheet.RowCount).First(Function(i) CStr(sheet.Cells(i, 3).Value) = comment)
+            sheet.Cells(row, 0).Value = moved
+            sheet.Cells(row, 6).Value = 1
+            Shell2010.Press(shell, "cb_task_update")
+
+            Assert.Equal(moved, CDate(Db.Scalar("SELECT hiduke FROM t_task WHERE comment = @p0", comment)))
+        Finally
+            Shell2010.Close(shell)
+            Db.Exec("DELETE FROM t_task WHERE comment = @p0", comment)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheThreeYearComparisonLoadsWithATaskOnALeapDay()
+        Dim comment = "閏日" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Db.Exec("INSERT INTO t_task (hiduke, tanto, comment, kanryo_flg, company_cd) VALUES ('2024/02/29', N'担当', @p0, '0', @p1)", comment, FirstCompany())
+        Dim messages As List(Of String) = Nothing
+        Dim shell = Shell2010.Start(messages)
+        Dim failure As Exception = Nothing
+        Dim loaded As New List(Of Object)
+        Try
+            Shell2010.WhenShown("Frm_task_print", Sub(f)
+                                                   Try
+                                                       Shell2010.Find(Of ComboBox)(f, "cbo_print_kbn").SelectedIndex = 1
+                                                       ' 2024 holds the day in its own range, 2025 in the range of the year before.
+                                                       For Each y In {"2024", "2025"}
+                                                           Shell2010.Find(Of TextBox)(f, "txt_y").Text = y
+                                                           Shell2010.Find(Of TextBox)(f, "txt_ms").Text = "02"
+                                                           Shell2010.Find(Of TextBox)(f, "txt_me").Text = "03"
+                                                           Shell2010.Press(f, "cb_search")
+                                                           loaded.Add(CObj(Shell2010.Find(Of Control)(f, "CrystalReportViewer1")).ReportSource)
+                                                       Next
+                                                   Catch ex As Exception
+                                                       failure = ex
+                                                   Finally
+                                                       f.Close()
+                                                   End Try
+                                               End Sub)
+            Shell2010.Press(shell, "cb_task_print")
+        Finally
+            Shell2010.Close(shell)
+            Db.Exec("DELETE FROM t_task WHERE comment = @p0", comment)
+        End Try
+        Assert.Null(failure)
+        Assert.Equal(2, loaded.Distinct().Count())
+        Assert.DoesNotContain(Nothing, loaded)
+    End Sub
+
 End Class
