@@ -148,4 +148,21 @@ Public Class ListsTest
         SetSetting("regno", "1")
     End Sub
 
+    <Fact>
+    Public Sub TheProductListTicksTheBarcodeLabelAsEachProductStoresIt()
+        Db.Exec("DELETE FROM m_syohin WHERE company_cd = '001' AND syohin_cd = '3000000093'")
+        Db.Exec("INSERT INTO m_syohin (syohin_cd, syohin_name, tanka, company_cd, print_flg) VALUES ('3000000093', N'ラベルなし', 300, '001', '0')")
+        Try
+            Using form As New Register.Frm_syohin
+                form.Show()
+                Dim sheet = Grid(form, "fp_list")
+                Dim label = Function(code As String) sheet.Cells(Enumerable.Range(0, sheet.RowCount).First(Function(i) CStr(sheet.Cells(i, 0).Value) = code), 7).Value
+                Assert.False(CBool(label("3000000093")))
+                Assert.True(CBool(label("1000000001")))
+            End Using
+        Finally
+            Db.Exec("DELETE FROM m_syohin WHERE company_cd = '001' AND syohin_cd = '3000000093'")
+        End Try
+    End Sub
+
 End Class
