@@ -223,4 +223,26 @@ Public Class SaleTest
         Assert.Equal(1, CInt(Db.Scalar("SELECT denno FROM m_ctrl_denno_regi WHERE terminal_no = 2")))
     End Sub
 
+    <Fact>
+    Public Sub F12AfterTheSaleIsSavedLeavesTheScreenToCompleteIt()
+        Dim form = OpenRegister(10000)
+        Dim scan = Find(Of TextBox)(form, "txtBarCode")
+        Enter(scan, "100000000100500")
+        Dim afterF12 As DialogResult = DialogResult.Abort
+        OnDialog("Frm_total", Sub(f)
+                                  Dim genkin = Find(Of TextBox)(f, "txtGenkin")
+                                  Enter(genkin, "1000")
+                                  KeyDown(f, Keys.F12)
+                                  afterF12 = f.DialogResult
+                                  Press(genkin, ChrW(Keys.Enter))
+                              End Sub)
+        Enter(scan, "")
+        CloseRegister(form, 10500)
+
+        ' The sale is saved by the first Enter; the screen stays until the second one counts it in the day's total.
+        Assert.Equal(DialogResult.None, afterF12)
+        Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM t_uriage_h")))
+        Assert.Equal(500, CInt(Db.Scalar("SELECT uriage_amount FROM t_cash_rireki WHERE kbn = '2'")))
+    End Sub
+
 End Class
