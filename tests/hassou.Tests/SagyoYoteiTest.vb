@@ -40,4 +40,19 @@ Public Class SagyoYoteiTest
         Assert.Equal(Date.Today, CDate(rows.Rows(1)("hiduke")).Date)
     End Sub
 
+    <Fact>
+    Public Sub ATaskMovedToAnotherDayIsSavedOnThatDay()
+        Db.Exec("DELETE FROM t_task WHERE company_cd = '393'")
+        Db.Exec("INSERT INTO t_task (hiduke, tanto, comment, kanryo_flg, company_cd) VALUES (@p0, N'担当', N'発送', '0', '393')", Date.Today)
+        Using form As New hassou.Frm_SagyoYotei
+            form.SetValue(Ui.Glovals("393"))
+            form.Show()
+            Application.DoEvents()
+            TypeCell(Ui.Find(Of FpSpread)(form, "fp_list"), 0, 0, Date.Today.AddDays(1).ToString("yyyy/MM/dd"))
+            Ui.Press(form, "cb_update")
+        End Using
+        Assert.Equal(Date.Today.AddDays(1), CDate(Db.Scalar("SELECT hiduke FROM t_task WHERE company_cd = '393'")).Date)
+        Db.Exec("DELETE FROM t_task WHERE company_cd = '393'")
+    End Sub
+
 End Class
