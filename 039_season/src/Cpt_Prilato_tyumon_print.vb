@@ -119,6 +119,7 @@ Public Class Cpt_Prilato_tyumon_print
 
             Exit Sub
         End If
+        ag_status = False
 
     End Sub
     ''' <summary>
