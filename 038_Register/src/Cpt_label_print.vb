@@ -204,6 +204,8 @@ Public Class Cpt_label_print
                 ' DrawImage works in the millimetre page unit set above, so label coordinates are
                 ' multiplied by 10; the barcode is drawn 70 × 20 mm.
                 list.list.Graphics.DrawImage(bim, (ll_start_col_x + st_marginl + 0.5F) * 10, (ll_start_col_y + 0.2F + syoumei_font + st_margint) * 10, 70, btop)
+                bim.Dispose()
+                bc.Dispose()
 
                 ' A price of 1234 prints as "単価 \1,234".
                 list.stringRC_AUTO("単価 \" & Convert.ToInt64(cmn.BlankCheckValue(dr.Item("syohin_tanka"), cmn.TypeS.Num)).ToString("#,##0"), ll_start_col_x + YOBI_LEFT, ll_start_col_y + 0.2 + syoumei_font + syoumei_top, 36, COL_WIDTH - 0.5, tanka_font)
