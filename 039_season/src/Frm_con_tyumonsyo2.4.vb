@@ -341,7 +341,7 @@ Partial Public Class Frm_con_tyumonsyo2
 
             ' The date range goes inside the same subquery, before GROUP BY closes it, so product
             ' and date must match on the same detail line.
-            If addwhere_t <> "" Then
+            If addwhere_t <> "" AndAlso where_last <> "" Then
                 where_last &= "and " & addwhere_t
             End If
             '商品分類か商品の選択がある場合
@@ -353,7 +353,7 @@ Partial Public Class Frm_con_tyumonsyo2
             ' Setting this whenever a product mode is chosen keeps the date-only subquery further
             ' down from being added as well, because the date range already sits inside this
             ' purchase subquery.
-            wk_dentype = True
+            wk_dentype = (where_last <> "")
         End If
 
 
@@ -361,13 +361,13 @@ Partial Public Class Frm_con_tyumonsyo2
             ' For a Long, Nothing is 0, so a typed 0 behaves the same as an empty box: no count
             ' condition is added below.
             ClsGloval.kaisu = CLng(txt_buy_su.Text) 'データ受取
-            wk_dentype = True
+            If ClsGloval.kaisu <> 0 Then wk_dentype = True
         Else
             ClsGloval.kaisu = Nothing
         End If
         If txt_buy_amount.Text <> "" Then
             ClsGloval.kingaku = CLng(txt_buy_amount.Text)  'データ受取
-            wk_dentype = True
+            If ClsGloval.kingaku <> 0 Then wk_dentype = True
         Else
             ClsGloval.kingaku = Nothing
         End If
