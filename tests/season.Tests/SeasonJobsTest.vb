@@ -562,4 +562,63 @@ Public Class SeasonJobsTest
         End Using
     End Sub
 
+    <Fact>
+    Public Sub PostalFormMessageKeepsALineFeedAsALineBreak()
+        Dim before As String
+        Using dlg As New season.Frm_con_yubintoriatukai
+            dlg.Show()
+            Dim box = Find(Of Control)(dlg, "txt_tusin")
+            before = box.Text
+            box.Text = "LINE1" & vbLf & "LINE2"
+            Press(dlg, "cb_ok")
+        End Using
+        Using again As New season.Frm_con_yubintoriatukai
+            again.Show()
+            Dim box = Find(Of Control)(again, "txt_tusin")
+            Assert.Equal("LINE1" & vbCrLf & "LINE2", box.Text)
+            box.Text = before
+            Press(again, "cb_ok")
+        End Using
+    End Sub
+
+    ''' <summary>Opens the order forms' condition dialog (the free-layout one when free) for S31, sets a reception date
+    ''' range and the given fields (a radio button's name, or name:text; the free one, opened as 981, gets a layout file), presses OK; gives its customer filter.</summary>
+    Private Shared Function OrderFilter(free As Boolean, ParamArray fields() As String) As String
+        Dim con As Form = If(free, CType(New season.Frm_con_tyumonsyo2Free, Form), New season.Frm_con_tyumonsyo2)
+        If free Then
+            CObj(con).is_dentype = "981"
+            fields = fields.Concat({"txt_filename:" & IO.Path.GetTempFileName()}).ToArray()
+        End If
+        CObj(con).SetValue(New cls.Cls_GlovalValiable With {.gs_company = "S31"})
+        con.Show()
+        Application.DoEvents()
+        For Each field In {"rb_uke_dt", "txt_dts_t:2020/01/01", "txt_dte_t:2020/12/31"}.Concat(fields)
+            Dim parts = field.Split({":"c}, 2)
+            If parts.Length = 1 Then Find(Of RadioButton)(con, field).Checked = True Else Find(Of Control)(con, parts(0)).Text = parts(1)
+        Next
+        Press(con, "cb_ok")
+        Dim filter As String = CObj(con).is_addwhere_t
+        con.Dispose()
+        Return filter
+    End Function
+
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub OrderFormDateRangeHoldsWithAProductModeButNoProductTicked(free As Boolean)
+        Dim messages = Dialogs.CollectMessages()
+        Dim filter = OrderFilter(free, "rb_syohin_t")
+        Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM Customer WHERE company_cd = 'S31' " & filter)))
+        Assert.Contains("buy_detail.den_toroku_dt between '2020/01/01' and '2020/12/31'", filter)
+    End Sub
+
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub OrderFormDateRangeHoldsWithAPurchaseCountOfZero(free As Boolean)
+        Dim messages = Dialogs.CollectMessages()
+        Dim filter = OrderFilter(free, "txt_buy_su:0", "txt_buy_amount:0")
+        Assert.Contains("buy_detail.den_toroku_dt between '2020/01/01' and '2020/12/31'", filter)
+    End Sub
+
 End Class
