@@ -621,4 +621,29 @@ Public Class SeasonJobsTest
         Assert.Contains("buy_detail.den_toroku_dt between '2020/01/01' and '2020/12/31'", filter)
     End Sub
 
+    <Fact>
+    Public Sub LabelsPrintedTwiceFromOnePreviewKeepTheirHistoryName()
+        Company("S32", "52", "SA32")
+        Dim messages = Dialogs.CollectMessages()
+        Dim label = "A4 12面(2列×6段)"
+        Using form = Open("S32", season.EnumMenuKbn.ss, "はがき・ラベル印刷")
+            Dim combo = Find(Of ComboBox)(form, "cbo_dentype")
+            combo.SelectedIndex = combo.Items.IndexOf(label)
+            WhenShown("Frm_Preview_Free", Sub(pre)
+                                              For i = 1 To 20
+                                                  Application.DoEvents()
+                                                  Threading.Thread.Sleep(50)
+                                              Next
+                                              For n = 1 To 2
+                                                  Dialogs.OnNextDialog(Sub(prn) prn.AcceptButton.PerformClick())
+                                                  Press(pre, "cb_print")
+                                              Next
+                                              pre.Close()
+                                          End Sub)
+            Press(form, "cb_print")
+        End Using
+        Assert.Empty(messages)
+        Assert.Equal({label & "を印刷"}, Db.Rows("SELECT DISTINCT save_name FROM m_print_taisyo WHERE company_cd = 'S32'").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+    End Sub
+
 End Class
