@@ -207,6 +207,7 @@ Public Class Frm_search_seikyu
             fps_list.ActiveColumnIndex = 0
             ' Rows are cleared first, so a search with no hits leaves the grid empty.
             fps_list.RowCount = 0
+            il_lastclickedrow = 0
             Me.Cursor = Cursors.WaitCursor
 
             Using reader As OleDbDataReader = ocm.ExecuteReader
@@ -947,8 +948,11 @@ Public Class Frm_search_seikyu
             End Try
 
             Try
-                ' The end date is whatever GetMatujitu returns for the first of the end month.
-                GetMatujitu(Date.Parse(mtb_y.Text & "/" & mtb_me.Text & "/01"), idt_e)
+                ' The end date is whatever GetMatujitu returns for the first of the end month; an
+                ' end month before the start month is taken from the following year.
+                Dim dt_me As Date = Date.Parse(mtb_y.Text & "/" & mtb_me.Text & "/01")
+                If dt_me < idt_s Then dt_me = dt_me.AddYears(1)
+                GetMatujitu(dt_me, idt_e)
                 If CheckDate(idt_e, "日付") = False Then
                     mtb_y.Focus()
                     Return False
