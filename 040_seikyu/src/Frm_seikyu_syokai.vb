@@ -134,7 +134,8 @@ Public Class Frm_seikyu_syokai
         '日付入力チェック
         If rb_dt1.Checked = True Then
             ' Month mode: the start is the first day of month mtb_ms in year mtb_y. The end comes
-            ' from calcCommon.GetMatujitu, given the first day of month mtb_me in the same year. A
+            ' from calcCommon.GetMatujitu, given the first day of month mtb_me in the same year
+            ' (the following year when mtb_me is before mtb_ms). A
             ' text that cannot be parsed shows the message and puts the focus back on the year
             ' box.
             Try
@@ -149,7 +150,9 @@ Public Class Frm_seikyu_syokai
                 Exit Sub
             End Try
             Try
-                Call calcCommon.GetMatujitu(DateTime.Parse(mtb_y.Text & "/" & mtb_me.Text & "/" & "01"), idt_e)
+                Dim dt_me As DateTime = DateTime.Parse(mtb_y.Text & "/" & mtb_me.Text & "/" & "01")
+                If dt_me < idt_s Then dt_me = dt_me.AddYears(1)
+                Call calcCommon.GetMatujitu(dt_me, idt_e)
                 If calcCommon.CheckDate(idt_e, "日付") = False Then
                     mtb_y.Focus()
                     Exit Sub
@@ -322,7 +325,7 @@ Public Class Frm_seikyu_syokai
         sqlstr = sqlstr & "( Buy.company_cd = buy_detail.company_cd ) and ( Buy.Denno = buy_detail.Denno ) and " & vbNewLine
         sqlstr = sqlstr & "( Buy.den_toroku_dt = buy_detail.den_toroku_dt ) and ( s.company_cd = t_seikyu.company_cd ) and " & vbNewLine
         sqlstr = sqlstr & "( s.seikyu_no = t_seikyu.seikyu_no ) and ( s.seikyu_reg_dt = t_seikyu.seikyu_reg_dt ) ) + " & vbNewLine
-        sqlstr = sqlstr & "( SELECT SUM(buy_detail.Soryo) FROM Buy, t_seikyu as s, buy_detail " & vbNewLine
+        sqlstr = sqlstr & "( SELECT SUM(isnull(buy_detail.Soryo,0)) FROM Buy, t_seikyu as s, buy_detail " & vbNewLine
         sqlstr = sqlstr & "WHERE ( s.company_cd = Buy.company_cd ) and ( s.seikyu_no = Buy.seikyu_no ) and " & vbNewLine
         sqlstr = sqlstr & "( s.seikyu_reg_dt = Buy.seikyu_reg_dt ) and ( Buy.company_cd = buy_detail.company_cd ) and " & vbNewLine
         sqlstr = sqlstr & "( Buy.Denno = buy_detail.Denno ) and ( Buy.den_toroku_dt = buy_detail.den_toroku_dt ) and " & vbNewLine
@@ -345,7 +348,7 @@ Public Class Frm_seikyu_syokai
         sqlstr = sqlstr & "( Buy.company_cd = buy_detail.company_cd ) and ( Buy.Denno = buy_detail.Denno ) and " & vbNewLine
         sqlstr = sqlstr & "( Buy.den_toroku_dt = buy_detail.den_toroku_dt ) and ( s.company_cd = t_seikyu.company_cd ) and " & vbNewLine
         sqlstr = sqlstr & "( s.seikyu_no = t_seikyu.seikyu_no ) and ( s.seikyu_reg_dt = t_seikyu.seikyu_reg_dt ) ) + " & vbNewLine
-        sqlstr = sqlstr & "( SELECT SUM(buy_detail.Soryo) FROM Buy, t_seikyu as s, buy_detail " & vbNewLine
+        sqlstr = sqlstr & "( SELECT SUM(isnull(buy_detail.Soryo,0)) FROM Buy, t_seikyu as s, buy_detail " & vbNewLine
         sqlstr = sqlstr & "WHERE ( s.company_cd = Buy.company_cd ) and ( s.seikyu_no = Buy.seikyu_no ) and " & vbNewLine
         sqlstr = sqlstr & "( s.seikyu_reg_dt = Buy.seikyu_reg_dt ) and ( Buy.company_cd = buy_detail.company_cd ) and " & vbNewLine
         sqlstr = sqlstr & "( Buy.Denno = buy_detail.Denno ) and ( Buy.den_toroku_dt = buy_detail.den_toroku_dt ) and " & vbNewLine
