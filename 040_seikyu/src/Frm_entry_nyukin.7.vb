@@ -13,7 +13,9 @@ Partial Public Class Frm_entry_nyukin
         Try
             If rb_dt1.Checked = True Then
                 idt_s = Date.Parse(mtb_y.Text & "/" & mtb_ms.Text & "/01")
-                calcCommon.GetMatujitu(Date.Parse(mtb_y.Text & "/" & mtb_me.Text & "/01"), idt_e)
+                Dim dt_me As Date = Date.Parse(mtb_y.Text & "/" & mtb_me.Text & "/01")
+                If dt_me < idt_s Then dt_me = dt_me.AddYears(1)
+                calcCommon.GetMatujitu(dt_me, idt_e)
             Else
                 idt_s = CDate(txt_dts.Text)
                 idt_e = CDate(txt_dte.Text)
@@ -105,6 +107,8 @@ Partial Public Class Frm_entry_nyukin
         End Try
 
         fps_list.RowCount = 0
+        il_lastclickedrow = 0
+        il_lastclickedrow2 = 0
         Dim X As Integer = 0
         Dim seikyuTotal As Decimal = 0, nyukinTotal As Decimal = 0
         For Each r As DataRow In ds.Tables(0).Rows
