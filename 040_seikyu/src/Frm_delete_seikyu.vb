@@ -270,6 +270,7 @@ Public Class Frm_delete_seikyu
             ' The sheet is cleared before reading. If the query returns no rows, the list stays
             ' empty.
             fps_list.RowCount = 0
+            il_lastclickedrow = 0
             Me.Cursor = Cursors.WaitCursor
             Using _dr As OleDb.OleDbDataReader = _com.ExecuteReader
 
