@@ -228,6 +228,7 @@ Public Class Frm_entry_seikyudt
             fps_list.ActiveRowIndex = 0
             fps_list.ActiveColumnIndex = 0
             fps_list.RowCount = 0
+            il_lastclickedrow = 0
             Me.Cursor = Cursors.WaitCursor
 
             Using reader As System.Data.OleDb.OleDbDataReader = comm.ExecuteReader
