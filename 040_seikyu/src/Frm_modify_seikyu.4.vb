@@ -350,9 +350,10 @@ Partial Public Class Frm_modify_seikyu
                     End Try
                 End If
 
-                ' The calendar is modeless. SetDateOfCalendar writes into whichever row is active
-                ' when a day is picked, not necessarily the row that was clicked.
-                AddHandler calendar.Click_day, AddressOf Me.SetDateOfCalendar
+                ' The calendar is modeless, so the clicked row is captured here and the picked
+                ' day is written to it even if the active row changes while the calendar is open.
+                Dim ln_calrow As Integer = e.Row
+                AddHandler calendar.Click_day, Sub(dt As DateTime) Me.SetDateOfCalendar(dt, ln_calrow)
                 calendar.Show()
 
             Case 3
@@ -440,12 +441,12 @@ Partial Public Class Frm_modify_seikyu
     ''' </summary>
     ''' <param name="dt">DateTime型</param>
     ''' <remarks></remarks>
-    Private Sub SetDateOfCalendar(ByVal dt As DateTime)
-        fps_list.Cells(fps_list.ActiveRowIndex, 0).Value = dt.ToString("yyyy/MM/dd")
+    Private Sub SetDateOfCalendar(ByVal dt As DateTime, ByVal row As Integer)
+        fps_list.Cells(row, 0).Value = dt.ToString("yyyy/MM/dd")
         '変更フラグセット
         mod_flg = True
         ' Marks the row as changed, in the same way fp_list_Change does.
-        fps_list.Cells(fps_list.ActiveRowIndex, 24).Value = 1
+        fps_list.Cells(row, 24).Value = 1
     End Sub
 
     Private Sub fp_list_CellClick(sender As System.Object, e As FarPoint.Win.Spread.CellClickEventArgs) Handles fp_list.CellClick
