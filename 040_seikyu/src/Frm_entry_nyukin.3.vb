@@ -605,9 +605,10 @@ Partial Public Class Frm_entry_nyukin
                     cls_Calendar.idt_selectDate = fps_list.Cells(e.Row, EnumList.IntElementNo.nyukin_dt).Value
                 End If
 
-                ' The calendar is modeless. SetDateOfCalendar writes to whichever row is active
-                ' when a day is picked, not necessarily e.Row.
-                AddHandler cls_Calendar.Click_day, AddressOf SetDateOfCalendar        'イベント追加
+                ' The calendar is modeless, so e.Row is captured here and the picked day is
+                ' written to it even if the active row changes while the calendar is open.
+                Dim ln_calrow As Integer = e.Row
+                AddHandler cls_Calendar.Click_day, Sub(dt As Date) SetDateOfCalendar(dt, ln_calrow)        'イベント追加
                 cls_Calendar.Show()                         'カレンダーフォーム起動
 
             Case EnumList.IntElementNo.view_nyukin_list
@@ -752,13 +753,13 @@ Partial Public Class Frm_entry_nyukin
     ''' Called by the calendar when a day is clicked. It also makes that day the fill date for later
     ''' confirms.
     ''' </summary>
-    Private Sub SetDateOfCalendar(ByVal dt As Date)     'デリゲートをうけとるイベントハンドラ
+    Private Sub SetDateOfCalendar(ByVal dt As Date, ByVal row As Integer)     'デリゲートをうけとるイベントハンドラ
 
         '日付をスプレッドに出力
-        fps_list.Cells(fps_list.ActiveRowIndex, EnumList.IntElementNo.nyukin_dt).Value = dt.ToString("yyyy/MM/dd")
+        fps_list.Cells(row, EnumList.IntElementNo.nyukin_dt).Value = dt.ToString("yyyy/MM/dd")
         idt_date = dt
         mod_flg = True
-        fps_list.Cells(fps_list.ActiveRowIndex, EnumList.IntElementNo.Flg).Value = 1
+        fps_list.Cells(row, EnumList.IntElementNo.Flg).Value = 1
 
     End Sub
     Private Sub fp_list_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles fp_list.CellClick
