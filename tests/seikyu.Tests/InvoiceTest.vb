@@ -347,4 +347,40 @@ Public Class InvoiceTest
         Assert.Equal(2200D, CDec(rows.Rows(1)("nyukin_amount")))
         Assert.Equal(#2024-05-27#, CDate(rows.Rows(1)("nyukin_dt")))
     End Sub
+
+    ''' <summary>Searches 請求削除 by month (the given year, start and end month) and returns its list.</summary>
+    Private Shared Function DeleteList(company As String, year As String, startMonth As String, endMonth As String) As FarPoint.Win.Spread.SheetView
+        Using form As New seikyu.Frm_delete_seikyu
+            form.SetValue(CObj(Gloval(company)))
+            form.Show()
+            Find(Of RadioButton)(form, "rb_dt1").Checked = True
+            Find(Of TextBox)(form, "mtb_y").Text = year
+            Find(Of TextBox)(form, "mtb_ms").Text = startMonth
+            Find(Of TextBox)(form, "mtb_me").Text = endMonth
+            Find(Of Button)(form, "cb_search").PerformClick()
+            Return Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list").ActiveSheet
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub TheDeleteListTakesAnEndMonthBeforeTheStartFromTheNextYear()
+        Company("971")
+        Invoice("971", 1, 1001, 1000, 500, "0", False)
+        Dim messages = Dialogs.CollectMessages()
+        ' A season starting in October 2023, searched up to May (the default when today is before the season month).
+        Dim sheet = DeleteList("971", "2023", "10", "05")
+        Assert.True(sheet.RowCount = 1, String.Join(" | ", messages))
+    End Sub
+
+    <Fact>
+    Public Sub TheDeleteListShowsTheGoodsOfAnInvoiceWithoutCarriage()
+        Company("974")
+        Invoice("974", 1, 1001, 1000, 0, "0", False)
+        Db.Exec("UPDATE Buy_detail SET Soryo = NULL WHERE company_cd = '974'")
+        Dim messages = Dialogs.CollectMessages()
+        Dim sheet = DeleteList("974", "2024", "05", "05")
+        Assert.True(sheet.RowCount = 1, String.Join(" | ", messages))
+        Assert.Equal(1000D, CDec(sheet.Cells(0, 6).Value))
+        Assert.Equal(1100D, CDec(sheet.Cells(0, 8).Value))
+    End Sub
 End Class

@@ -73,6 +73,36 @@ Public Class MeisaiTest
     End Sub
 
     <Fact>
+    Public Sub TheCollectionCsvKeepsAnAddressWithACommaInOneField()
+        InvoiceTest.Company("897")
+        InvoiceTest.Order("897", 897001, 1001, 2, 100, 500)
+        InvoiceTest.Order("897", 897002, 1002, 3, 1000, 0)
+        Db.Exec("UPDATE Customer SET Customer_add1 = N'港区1-2-3, 港ビル' WHERE company_cd = '897' AND Customer_id = 1001")
+        Dim messages = Dialogs.CollectMessages()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "yamato-" & Guid.NewGuid().ToString("N") & ".csv")
+        InvoiceTest.IssueAll("897", Sub(meisai)
+                                        InvoiceTest.OnShown("ヤマト収納代行出力指定", Sub(d)
+                                                                                 Find(Of TextBox)(d, "txt_filename").Text = file
+                                                                                 Find(Of RadioButton)(d, "rb_rep").Checked = True
+                                                                                 Find(Of Button)(d, "cb_ok").PerformClick()
+                                                                             End Sub)
+                                        Find(Of Button)(meisai, "cb_galdenex_cvs").PerformClick()
+                                    End Sub)
+        Assert.True(IO.File.Exists(file), String.Join(" | ", messages))
+        Dim records As New List(Of String())
+        Using parser As New FileIO.TextFieldParser(file, Text.Encoding.GetEncoding("shift_jis")) With {.Delimiters = {","}, .HasFieldsEnclosedInQuotes = True}
+            While Not parser.EndOfData
+                records.Add(parser.ReadFields())
+            End While
+        End Using
+        IO.File.Delete(file)
+        Dim head = records(0).ToList()
+        Assert.All(records, Sub(r) Assert.Equal(head.Count, r.Length))
+        Dim yamada = records.Single(Function(r) r(head.IndexOf("収納代行請求先名")) = "山田太郎")
+        Assert.Equal("港区1-2-3, 港ビル", yamada(head.IndexOf("収納代行請求先住所")))
+    End Sub
+
+    <Fact>
     Public Sub TheDiscountBringsTheTotalToTheAmountAsked()
         InvoiceTest.Company("884")
         InvoiceTest.Order("884", 884001, 1001, 1, 1000, 0)
@@ -94,6 +124,26 @@ Public Class MeisaiTest
         Assert.Equal(91D, CDec(staged))
         Assert.NotNull(InvoiceTest.PdfSince(started))
         Assert.Equal(91D, CDec(Db.Scalar("SELECT nebiki_amount FROM t_seikyu WHERE company_cd = '884'")))
+    End Sub
+
+    <Fact>
+    Public Sub TheRoundingGapIsTakenOutOfTheDiscount()
+        ' Fractions cut off: 1010 asked gives 918 before tax (82 off 1000), whose taxed total 1009 falls 1 short.
+        InvoiceTest.Company("978", "1")
+        InvoiceTest.Order("978", 898001, 1001, 1, 1000, 0)
+        Dim messages = Dialogs.CollectMessages()
+        Dim staged As Object = Nothing
+        IssueOne("978", Sub(meisai)
+                            InvoiceTest.OnShown("Frm_nebiki", Sub(d)
+                                                                  Find(Of TextBox)(d, "txt_nebiki").Text = "1010"
+                                                                  Find(Of Button)(d, "cb_nebiki").PerformClick()
+                                                              End Sub)
+                            Find(Of Button)(meisai, "cb_nebiki").PerformClick()
+                            staged = Db.Scalar("SELECT nebiki_amount FROM temp_seikyu WHERE company_cd = '978'")
+                        End Sub)
+        Assert.True(staged IsNot Nothing, String.Join(" | ", messages))
+        ' 919 before tax is 1010.9, cut to the 1010 asked.
+        Assert.Equal(81D, CDec(staged))
     End Sub
 
     <Fact>
