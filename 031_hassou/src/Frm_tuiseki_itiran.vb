@@ -338,7 +338,9 @@ Public Class Frm_tuiseki_itiran
                 Exit Sub
             End Try
             Try
-                cmn.calcCommon.GetMatujitu(Date.Parse(mtb_y.Text & "/" & mtb_me.Text & "/01"), dt2)
+                Dim dt_me As Date = Date.Parse(mtb_y.Text & "/" & mtb_me.Text & "/01")
+                If dt_me < dt1 Then dt_me = dt_me.AddYears(1)
+                cmn.calcCommon.GetMatujitu(dt_me, dt2)
             Catch ex As Exception
                 MessageBox.Show("日付の指定が間違っています。")
                 mtb_y.Focus()
