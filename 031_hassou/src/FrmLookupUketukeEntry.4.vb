@@ -58,7 +58,9 @@ Partial Public Class FrmLookupUketukeEntry
             End Try
 
             Try
-                cmn.calcCommon.GetMatujitu(System.DateTime.Parse(mtb_y.Text & "/" & mtb_me.Text & "/01"), to_ymd)
+                Dim dt_me As System.DateTime = System.DateTime.Parse(mtb_y.Text & "/" & mtb_me.Text & "/01")
+                If dt_me < from_ymd Then dt_me = dt_me.AddYears(1)
+                cmn.calcCommon.GetMatujitu(dt_me, to_ymd)
             Catch ex As Exception
                 MessageBox.Show("日付の指定が間違っています。")
                 mtb_y.Focus()
