@@ -68,7 +68,9 @@ Friend Module SearchPanel
             End Try
 
             Try
-                cmn.calcCommon.GetMatujitu(DateTime.Parse(mtb_y.Text & "/" & mtb_me.Text & "/01"), dt)
+                Dim dt_me As DateTime = DateTime.Parse(mtb_y.Text & "/" & mtb_me.Text & "/01")
+                If dt_me < dts Then dt_me = dt_me.AddYears(1)
+                cmn.calcCommon.GetMatujitu(dt_me, dt)
 
             Catch ex As Exception
                 MessageBox.Show("日付の指定が間違っています。")
