@@ -108,9 +108,10 @@ Partial Public Class frm_toiawase_set
             Try
                 ' Only the Day of the value returned into dt_to is used, rebuilt onto the end
                 ' month. Months 4 to 6 of one year give the 1st of month 4 through the 30th of
-                ' month 6. An end month before the start month yields an empty range, not an
-                ' error.
-                cmn.calcCommon.GetMatujitu(DateTime.Parse(mtb_y.Text & "/" & mtb_me.Text & "/01"), dt_to)
+                ' month 6. An end month before the start month is taken from the following year.
+                Dim dt_me As DateTime = DateTime.Parse(mtb_y.Text & "/" & mtb_me.Text & "/01")
+                If dt_me < dt_from Then dt_me = dt_me.AddYears(1)
+                cmn.calcCommon.GetMatujitu(dt_me, dt_to)
             Catch ex As Exception
                 MessageBox.Show("日付の指定が間違っています。")
                 mtb_y.Focus()
