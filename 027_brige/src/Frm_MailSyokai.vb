@@ -129,7 +129,9 @@ Public Class Frm_MailSyokai
             End Try
 
             Try
-                Call cmn.calcCommon.GetMatujitu(DateTime.Parse(Me.mtb_y.Text & "/" & Me.mtb_me.Text & "/01"), dts)
+                Dim dt_me As DateTime = DateTime.Parse(Me.mtb_y.Text & "/" & Me.mtb_me.Text & "/01")
+                If dt_me < dte Then dt_me = dt_me.AddYears(1)
+                Call cmn.calcCommon.GetMatujitu(dt_me, dts)
             Catch ex As Exception
                 Windows.Forms.MessageBox.Show("日付の指定が間違っています。")
                 Me.mtb_y.Focus()
