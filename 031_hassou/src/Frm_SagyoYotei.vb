@@ -469,7 +469,8 @@ Public Class Frm_SagyoYotei
                     lfrm_cal.idt_selectDate = CDate(fps_list.Cells(e.Row, 0).Value)
                 End If
 
-                AddHandler lfrm_cal.Click_day, AddressOf SetDateOfCalendar
+                Dim ln_calrow As Integer = e.Row
+                AddHandler lfrm_cal.Click_day, Sub(dt As Date) SetDateOfCalendar(dt, ln_calrow)
                 lfrm_cal.Show()
             Case 3
                 fps_list.Cells(e.Row, 6).Value = 1 'フラグon
@@ -481,11 +482,11 @@ Public Class Frm_SagyoYotei
     ''' whose button opened the calendar, because the calendar is not modal. The flag is set here
     ''' directly.
     ''' </summary>
-    Private Sub SetDateOfCalendar(ByVal dt As Date)
-        fps_list.Cells(fps_list.ActiveRowIndex, 0).Value = dt.ToString("yyyy/MM/dd")
+    Private Sub SetDateOfCalendar(ByVal dt As Date, ByVal row As Integer)
+        fps_list.Cells(row, 0).Value = dt.ToString("yyyy/MM/dd")
         mod_flg = True
-        fps_list.Cells(fps_list.ActiveRowIndex, 6).Value = 1 'フラグon
-        fps_list.SetActiveCell(fps_list.ActiveRowIndex, 2)
+        fps_list.Cells(row, 6).Value = 1 'フラグon
+        fps_list.SetActiveCell(row, 2)
     End Sub
 #End Region
 
