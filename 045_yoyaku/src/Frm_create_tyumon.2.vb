@@ -261,12 +261,15 @@ Partial Public Class Frm_create_tyumon
 
                     '描画停止を解除
                     fp_list.ResumeLayout(True)
+                Else
+                    Call SetSelectKensu()
                 End If
 
             End Using
         End Using
 
         Finally
+        fp_list.ResumeLayout(True)
         '接続が開いていたら閉じる
         If MySqlConnection.State = ConnectionState.Open Then
             MySqlConnection.Close()
