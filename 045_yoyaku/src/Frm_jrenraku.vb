@@ -579,6 +579,7 @@ Public Class Frm_jrenraku
                 frm.ds_fax = dsIkkatu
                 frm.ikkatuflg = True
                 frm.ShowDialog()
+                frm.Dispose()
             End If
         End If
 
