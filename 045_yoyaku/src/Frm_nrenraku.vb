@@ -286,6 +286,7 @@ Public Class Frm_nrenraku
                     fpr.list_name = "Fax"
                     fpr.w_title = "FAX送付イメージ"
                     fpr.ShowDialog()
+                    fpr.Dispose()
                 Else
                     Dim fkakunin As New Frm_kakunin
                     fkakunin.is_honbun = honbun
@@ -743,6 +744,7 @@ Public Class Frm_nrenraku
                 fpr.ds_fax = dsIkkatu
                 fpr.ikkatuflg = True
                 fpr.ShowDialog()
+                fpr.Dispose()
             End If
         End If
         cmn.cmnModule.sWaitTime(1000, "送信完了")
