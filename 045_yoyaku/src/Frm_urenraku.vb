@@ -283,6 +283,7 @@ Public Class Frm_urenraku
 
                     fprev.w_title = "FAX送付イメージ"
                     fprev.ShowDialog()
+                    fprev.Dispose()
                 Else    '＊その他のとき...メール
                     Dim fprev As New Frm_kakunin
                     fprev.is_honbun = honbun
@@ -614,6 +615,7 @@ Public Class Frm_urenraku
                 fprev.ds_fax = dsIkkatu
                 fprev.ikkatuflg = True
                 fprev.ShowDialog()
+                fprev.Dispose()
             End If
         End If
 
