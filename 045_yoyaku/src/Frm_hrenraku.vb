@@ -70,6 +70,11 @@ Public Class Frm_hrenraku
     End Sub
 
     Private Sub SpreadSet()
+        If txt_uketuke.Text <> "" AndAlso Not IsNumeric(txt_uketuke.Text) Then
+            MessageBox.Show("受付番号は数値で入力してください。")
+            Exit Sub
+        End If
+
         Dim cn As New OleDbConnection
         If MSSSqlConnect(cn, True) = False Then Exit Sub
 
@@ -129,6 +134,7 @@ Public Class Frm_hrenraku
                 fcoment.is_coment2 = Me.fps_list.Cells(e.Row, 11).Value
                 fcoment.is_coment3 = Me.fps_list.Cells(e.Row, 12).Value
                 If fcoment.ShowDialog = Windows.Forms.DialogResult.Cancel Then
+                    fcoment.Dispose()
                     Exit Sub
                 End If
                 Me.fps_list.Cells(e.Row, 10).Value = fcoment.is_coment1
@@ -181,6 +187,7 @@ Public Class Frm_hrenraku
 
                     fprev.w_title = "FAX送付イメージ"
                     fprev.ShowDialog()
+                    fprev.Dispose()
                 Else    '＊その他のとき...メール
                     Dim fprev As New Frm_kakunin
                     fprev.is_honbun = honbun
@@ -445,6 +452,7 @@ Public Class Frm_hrenraku
             fprev.ds_fax = dsIkkatu
             fprev.ikkatuflg = True
             fprev.ShowDialog()
+            fprev.Dispose()
         End If
 
         sWaitTime(1000, "送信完了")
