@@ -302,6 +302,7 @@ Partial Public Class Frm_orenraku
         Finally
             If cm IsNot Nothing Then cm.Dispose()
             If cn.State = ConnectionState.Open Then cn.Close()
+            fp_list.ResumeLayout(True)
             Cursor = Cursors.Default
         End Try
 
