@@ -305,6 +305,7 @@ Partial Public Class Frm_orenraku
         Call SetSelectKensu()
 
         Finally
+        fp_list.ResumeLayout(True)
         ' The Using blocks dispose only the command and the reader, so the connection is closed
         ' here.
         If cn.State = ConnectionState.Open Then
