@@ -691,7 +691,7 @@ Public Class Frm_jrenraku
     Private Function ue_replace(ByVal bun As String) As String
         Dim rtnbun As String = bun
 
-        For l As Integer = 0 To arr_repchar.Count - 1
+        For Each l As Integer In Enumerable.Range(0, arr_repchar.Count).OrderByDescending(Function(k) arr_repchar(k).Length)
             ' Turns a token such as 【氏名】 into the pattern 【[^】]*氏名[^【]*】. Bracketed text around
             ' the token then matches along with it, e.g. 【様:氏名】. The token needs a bracket at each
             ' end. An empty replace_char makes Insert throw, and regex characters in it act as
