@@ -907,7 +907,7 @@ Public Class Frm_nrenraku
 
         ' arr_repchar(ii) and arr_testrep(ii) must describe the same placeholder. gettestArr and
         ' getData fill the two lists side by side at the same index.
-        For ii = 0 To arr_repchar.Count - 1
+        For Each ii In Enumerable.Range(0, arr_repchar.Count).OrderByDescending(Function(k) arr_repchar(k).Length)
 
             ' Turns a placeholder such as 【NAME】 into the pattern 【[^】]*NAME[^【]*】, so any text
             ' the template writes inside the same brackets is kept or dropped together with the
