@@ -28,7 +28,7 @@ Public Class FrmtestMail
         Dim replace_str As String = rt_honbun.Text
         ' arr_repchar and arr_testrep are filled from the same row in gettestArr, so index i pairs
         ' a tag with its test value; both lists must keep the same order and length.
-        For i As Integer = 0 To arr_repchar.Count - 1
+        For Each i As Integer In Enumerable.Range(0, arr_repchar.Count).OrderByDescending(Function(k) arr_repchar(k).Length)
             ' Builds a pattern from a tag such as "【氏名】" into "【[^】]*氏名[^【]*】", so text written
             ' inside the brackets around the name still matches, e.g. "【お客様氏名様】".
             Dim matchline As System.Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex(arr_repchar.Item(i).Insert(arr_repchar.Item(i).Length - 1, "[^【]*").Insert(1, "[^】]*"))
@@ -361,7 +361,7 @@ Public Class FrmtestMail
         il_id = id
         Dim ls_Sql As String = ""
         ls_Sql = "SELECT [kbn]"
-        ls_Sql += ",[id] ,[nyukin_cd] ,[kenmei] ,[honbun], hinagata_name FROM [t_mail_hinagata]"
+        ls_Sql += ",[id] ,[nyukin_cd] ,[kenmei] ,[honbun], hinagata_name, emailadd FROM [t_mail_hinagata]"
         ls_Sql += " Where id = '" & id & "' ORDER BY ID"
         Dim ds As New DataSet
         If MySqlSelect(ls_Sql, ds, True) = False Then
@@ -372,6 +372,7 @@ Public Class FrmtestMail
             txt_kenmei.Text = dr("kenmei").ToString
             rt_honbun.Text = dr("honbun").ToString
             txt_hinagata.Text = dr("hinagata_name").ToString
+            txt_mail.Text = dr("emailadd").ToString
             il_id = dr("id").ToString
         Next
 
