@@ -200,4 +200,44 @@ Public Class YoyakuRenrakuTest
         Assert.Equal("1", Db.Scalar("SELECT urenraku_flg FROM Buy WHERE company_cd = 'Y53'").ToString)
     End Sub
 
+    <Fact>
+    Public Sub TheTestMailFillsATokenWhoseNameStartsWithAnotherTokensName()
+        Dim messages = Dialogs.CollectMessages()
+        Dim received = Mails(Sub()
+                                 Using form As New yoyaku.FrmtestMail With {.is_kbn = "1"}
+                                     form.SetValue(New cls.Cls_GlovalValiable With {.gs_company = "001"})
+                                     form.Show()
+                                     Application.DoEvents()
+                                     Find(Of TextBox)(form, "txt_kenmei").Text = "定期のご案内"
+                                     Find(Of RichTextBox)(form, "rt_honbun").Text = "【購入サイクル】、【購入サイクル日数】日ごと"
+                                     Press(form, "cb_test")
+                                 End Using
+                             End Sub)
+
+        Assert.Single(received)
+        Assert.Contains("毎日、10日ごと", received(0).MainText)
+    End Sub
+
+    <Fact>
+    Public Sub ALoadedTemplateKeepsItsSenderAddressWhenSavedAgain()
+        Dim messages = Dialogs.CollectMessages()
+        Dim id = Template("3", "差出人Y58", "発送のご案内", "本文")
+        Db.Exec("UPDATE t_mail_hinagata SET emailadd = 'office@example.jp' WHERE id = @p0", id)
+        Using form As New yoyaku.FrmtestMail With {.is_kbn = "3"}
+            form.SetValue(New cls.Cls_GlovalValiable With {.gs_company = "001"})
+            form.Show()
+            Application.DoEvents()
+            Dialogs.OnNextDialog(Sub(search)
+                                     Dim list = Find(Of FarPoint.Win.Spread.FpSpread)(search, "fp_list").ActiveSheet
+                                     list.ActiveRowIndex = Enumerable.Range(0, list.RowCount).First(Function(r) list.Cells(r, 1).Value.ToString = id)
+                                     Press(search, "cb_select")
+                                 End Sub)
+            Press(form, "cb_select")
+            Assert.Equal("差出人Y58", Find(Of TextBox)(form, "txt_hinagata").Text)
+            Press(form, "cb_save")
+        End Using
+
+        Assert.Equal("office@example.jp", Db.Scalar("SELECT emailadd FROM t_mail_hinagata WHERE id = @p0", id).ToString)
+    End Sub
+
 End Class
