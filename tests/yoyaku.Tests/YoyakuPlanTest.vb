@@ -228,4 +228,24 @@ Public Class YoyakuPlanTest
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AllOnInTheDetailIsSavedWhenClosingIsAnsweredYes()
+        Company("Y67")
+        PlannedLine("Y67", Nothing)
+        Dim messages = Dialogs.CollectMessages(answerYes:=True)
+        Using form As New yoyaku.FrmSyukkaYotei
+            form.SetValue(New cls.Cls_GlovalValiable With {.gs_company = "Y67", .gdt_season = Date.Today.AddDays(-30)})
+            form.Show()
+            Application.DoEvents()
+            Dialogs.OnNextDialog(Sub(detail)
+                                     Press(detail, "cb_on")
+                                     detail.Close()
+                                 End Sub)
+            DoubleClickCell(Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list"), 1, 2)
+        End Using
+
+        Assert.Contains("表示されているデータには変更が加えられています。保存しますか？", messages)
+        Assert.Equal(Date.Today, CDate(Db.Scalar("SELECT yotei_dt FROM Buy_detail WHERE company_cd = 'Y67'")).Date)
+    End Sub
+
 End Class
