@@ -611,7 +611,8 @@ end_syori:
                     d_calendar.idt_selectDate = Convert.ToDateTime(fps_list.Cells(e.Row, 4).Value)
 
                 End If
-                AddHandler d_calendar.Click_day, AddressOf detail_dataset2
+                Dim cal_row As Integer = e.Row
+                AddHandler d_calendar.Click_day, Sub(dt As DateTime) detail_dataset2(dt, cal_row)
 
 
                 d_calendar.Show()
@@ -629,9 +630,9 @@ end_syori:
 
         mod_flg = True
     End Sub
-    Private Sub detail_dataset2(ByVal dt As DateTime)
-        fps_list.Cells(fps_list.ActiveRowIndex, 4).Value = dt.ToString("yyyy/MM/dd")
-        fps_list.Cells(fps_list.ActiveRowIndex, 24).Value = 1
+    Private Sub detail_dataset2(ByVal dt As DateTime, ByVal row As Integer)
+        fps_list.Cells(row, 4).Value = dt.ToString("yyyy/MM/dd")
+        fps_list.Cells(row, 24).Value = 1
 
         '----20191011 -ST- 日付変更した時の出荷予定納期を計算
         Dim l_syohin_nissu As Long = 0
@@ -641,10 +642,10 @@ end_syori:
             ' Ship date = requested date + the day count GetSyoyoNissu returns for column 28. For
             ' example, a day count of 3 gives a ship date three days after the requested date. Any
             ' failure here leaves the ship date unchanged, with no message.
-            GetSyoyoNissu((CStr(fps_list.Cells(fps_list.ActiveRowIndex, 28).Value)), l_syohin_nissu, fps_list.ActiveRowIndex)
+            GetSyoyoNissu((CStr(fps_list.Cells(row, 28).Value)), l_syohin_nissu, row)
 
-            dtcalc = CDate(fps_list.Cells(fps_list.ActiveRowIndex, 4).Value)
-            fps_list.Cells(fps_list.ActiveRowIndex, 2).Value = dtcalc.AddDays(l_syohin_nissu)
+            dtcalc = CDate(fps_list.Cells(row, 4).Value)
+            fps_list.Cells(row, 2).Value = dtcalc.AddDays(l_syohin_nissu)
 
         Catch ex As Exception
 
