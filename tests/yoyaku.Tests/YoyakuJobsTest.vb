@@ -149,4 +149,53 @@ Public Class YoyakuJobsTest
         End Using
     End Sub
 
+    ''' <summary>Order 1 with two lines of P1 (row_no 1 sorted second, row_no 2 sorted first), both without a planned date.</summary>
+    Private Shared Sub TwoLines(company As String)
+        Db.Exec("INSERT INTO Buy (Denno, den_toroku_dt, company_cd, Customer_id, Customer_name, Customer_add1) VALUES (1, @p0, @p1, 1, N'CUST1', N'東京都')", Date.Today, company)
+        Db.Exec("INSERT INTO Buy_detail (Denno, den_toroku_dt, row_no, sort_no, company_cd, Customer_id, Customer_name, syohin_id1, Syohin_su1, syohin_id2, syohin_su2, dentype) " &
+                "VALUES (1, @p0, 1, 2, @p1, 3, N'CUST3', 'P1', 1, 'P1', 1, 1), (1, @p0, 2, 1, @p1, 3, N'CUST3', 'P1', 2, 'P1', 2, 1)", Date.Today, company)
+    End Sub
+
+    Private Shared Function OpenPlan(company As String) As yoyaku.FrmHassouYotei
+        Dim form As New yoyaku.FrmHassouYotei
+        form.SetValue(New cls.Cls_GlovalValiable With {.gs_company = company, .gdt_season = Date.Today.AddDays(-30)})
+        form.Show()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    <Fact>
+    Public Sub APlannedDateIsSavedOnALineWhoseSecondProductWasCleared()
+        Company("Y16")
+        TwoLines("Y16")
+        Dim messages = Dialogs.CollectMessages()
+        Dim planned = Date.Today.AddDays(5)
+        Using form = OpenPlan("Y16")
+            Dim list = Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list").ActiveSheet
+            Dim row = Enumerable.Range(0, list.RowCount).First(Function(r) CInt(list.Cells(r, 25).Value) = 1)
+            list.Cells(row, 2).Value = planned.ToString("yyyy/MM/dd")
+            list.Cells(row, 16).Value = Nothing
+            list.Cells(row, 24).Value = 1
+            Press(form, "cb_save")
+        End Using
+
+        Dim line = Db.Rows("SELECT yotei_dt, syohin_id2 FROM Buy_detail WHERE company_cd = 'Y16' AND row_no = 1").Rows(0)
+        Assert.Equal(planned, CDate(line(0)).Date)
+        Assert.Equal("", line(1).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub DeletingALineDeletesThatLineAndNotTheOneOfItsSortNumber()
+        Company("Y17")
+        TwoLines("Y17")
+        Dim messages = Dialogs.CollectMessages(answerYes:=True)
+        Using form = OpenPlan("Y17")
+            Dim list = Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list").ActiveSheet
+            list.ActiveRowIndex = Enumerable.Range(0, list.RowCount).First(Function(r) CInt(list.Cells(r, 25).Value) = 1)
+            Press(form, "cb_delete")
+        End Using
+
+        Assert.Equal({"2"}, Db.Rows("SELECT row_no FROM Buy_detail WHERE company_cd = 'Y17'").Rows.Cast(Of DataRow).Select(Function(x) x(0).ToString).ToArray())
+    End Sub
+
 End Class
