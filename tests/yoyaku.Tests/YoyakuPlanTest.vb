@@ -211,6 +211,31 @@ Public Class YoyakuPlanTest
     End Sub
 
     <Fact>
+    Public Sub TheWeekListsAnOrderOnEachOfTwoDaysItIsPlannedFor()
+        Company("Y68")
+        Dim today = Date.Today
+        ' The week tab starts on this week's Monday (a Sunday goes back a week).
+        Dim first = If(today.DayOfWeek = DayOfWeek.Sunday, today.AddDays(-7), today.AddDays(1 - CInt(today.DayOfWeek)))
+        Db.Exec("INSERT INTO Buy (Denno, den_toroku_dt, company_cd, Customer_id, Customer_name, Customer_add1) VALUES (1, @p0, 'Y68', 1, N'CUST1', N'東京都')", today)
+        Db.Exec("INSERT INTO Buy_detail (Denno, den_toroku_dt, row_no, sort_no, company_cd, Customer_id, Customer_name, syohin_id1, syohin_name1, Syohin_su1, dentype, yotei_dt) " &
+                "VALUES (1, @p0, 1, 1, 'Y68', 3, N'CUST3', 'P1', N'P1', 1, 1, @p1), (1, @p0, 2, 2, 'Y68', 3, N'CUST3', 'P1', N'P1', 1, 1, @p2)", today, first, first.AddDays(1))
+        Dim messages = Dialogs.CollectMessages()
+
+        Using form As New yoyaku.FrmSyukkaYotei
+            form.SetValue(New cls.Cls_GlovalValiable With {.gs_company = "Y68", .gdt_season = today.AddDays(-30)})
+            form.Show()
+            Application.DoEvents()
+            Find(Of GrapeCity.Win.Containers.GcTabControl)(form, "GcTabControl1").SelectedIndex = 1
+            Application.DoEvents()
+            Dim week = Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list2").ActiveSheet
+            Assert.Equal(first, CDate(week.ColumnHeader.Cells(1, 0).Value))
+            For Each column In {0, 4}
+                Assert.Contains(Enumerable.Range(0, week.RowCount), Function(r) If(week.Cells(r, column).Value, "").ToString.Contains("CUST1"))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TheMonthsPlanPrintsAsACalendar()
         Company("Y66")
         Dim today = Date.Today
