@@ -49,6 +49,15 @@ Public Class MailTest
     End Sub
 
     <Fact>
+    Public Sub APopBeforeSmtpServerThatIsNotFoundEndsTheSendWithAMessage()
+        Db.Exec("DELETE FROM m_mail")
+        Db.Exec("INSERT INTO m_mail (id, smtpserver, smtpuser, smtppass, smtpport, fromadd, popflg, popserver, popport, sslflg) VALUES (1, '127.0.0.1', 'shop', 'secret', '25', 'shop@example.jp', '1', 'pop.example.invalid', '110', '0')")
+        Dim messages = Dialogs.CollectMessages()
+        Assert.False(New cls.Cls_mail().SendMail("", "customer@example.jp", "件名", "本文", "", False))
+        Assert.Contains(messages, Function(m) m.StartsWith("メール送信でエラー。"))
+    End Sub
+
+    <Fact>
     Public Sub AnAttachmentNamedInAnUnknownCharsetDoesNotStopTheMailBeingRead()
         Dim mail = String.Join(vbCrLf, "Subject: order", "Content-Type: multipart/mixed; boundary=""b""", "", "--b", "Content-Type: text/plain; charset=us-ascii", "", "order body", "--b",
                                "Content-Type: text/csv", "Content-Disposition: attachment; filename*=x-unknown''order.csv", "", "1,2", "--b--", "")
