@@ -594,6 +594,7 @@ Partial Public Class FrmReservation
         fcust.CustKbn = EnumCustomerKbn.Irai
         AddHandler fcust.Add_After_Customer, AddressOf Me.AddcustomerIrai
         fcust.ShowDialog()
+        fcust.Dispose()
     End Sub
 #End Region
 
@@ -631,6 +632,7 @@ Partial Public Class FrmReservation
         fcust.CustKbn = EnumCustomerKbn.Seikyu
         AddHandler fcust.Add_After_Customer, AddressOf Me.Addcustomer_Seikyu
         fcust.ShowDialog()
+        fcust.Dispose()
     End Sub
 #End Region
 
@@ -650,6 +652,7 @@ Partial Public Class FrmReservation
         fCust.CustKbn = EnumCustomerKbn.Tomdoke
         AddHandler fCust.Add_After_Customer, AddressOf Me.AddcustomerTodoke
         fCust.ShowDialog()
+        fCust.Dispose()
     End Sub
     ''' <summary>
     ''' 修正
@@ -667,6 +670,7 @@ Partial Public Class FrmReservation
         fcust.CustKbn = EnumCustomerKbn.Tomdoke
         AddHandler fcust.Add_After_Customer, AddressOf Me.AddcustomerTodoke
         fcust.ShowDialog()
+        fcust.Dispose()
     End Sub
 #End Region
 #Region "クリックイベント 依頼主・届け先・請求先 右クリック メニュー表示"
