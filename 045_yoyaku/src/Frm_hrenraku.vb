@@ -35,7 +35,7 @@ Public Class Frm_hrenraku
             fps_list.ColumnHeader.Cells(0, 5).Value = "発送予定日"
         End If
 
-        dtp_ukes.Value = ClsGloval.gdt_season
+        dtp_ukes.Value = If(ClsGloval.gdt_season = Nothing, DateTime.Today, ClsGloval.gdt_season)
         dtp_ukee.Value = DateTime.Today.Date
         fps_list.RowCount = 0
 
