@@ -235,4 +235,15 @@ Public Class YoyakuContactTest
         Assert.Equal("1", Db.Scalar("SELECT krenraku_flg FROM Buy_detail WHERE company_cd = 'Y23'").ToString)
     End Sub
 
+    <Fact>
+    Public Sub TheCompletionMailOpensForACompanyWithoutASeasonFromToday()
+        Dim messages = Dialogs.CollectMessages()
+        Using form As New yoyaku.Frm_hrenraku With {.is_kbn = "3"}
+            form.SetValue(New cls.Cls_GlovalValiable With {.gs_company = "Y25", .gdt_season = Date.MinValue})
+            form.Show()
+            Application.DoEvents()
+            Assert.Equal(Date.Today, Find(Of DateTimePicker)(form, "dtp_ukes").Value.Date)
+        End Using
+    End Sub
+
 End Class
