@@ -21,7 +21,7 @@ Public Class Frm_uriage_syukei
     Private Sub Frm_uriage_syukei_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = w_title
         rb_hassou.Visible = ClsGloval.ClsUnit.Hassou
-        dtp_sdt.Value = ClsGloval.gdt_season.Date
+        dtp_sdt.Value = If(ClsGloval.gdt_season = Nothing, DateTime.Today, ClsGloval.gdt_season.Date)
         dtp_edt.Value = DateTime.Today
         cbo_syukei.Items.AddRange(New String() {"依頼主別", "お客様分類2別", "商品別(重量)", "商品別(重量)前年対比"})
         cbo_joken.Items.AddRange(New String() {"全て", "発送済", "請求済", "入金済", "印刷済", "未印刷"})
