@@ -125,4 +125,15 @@ Public Class SyukeiTest
         Assert.Contains("この集計区分では選択された条件は指定できません。", messages)
     End Sub
 
+    <Fact>
+    Public Sub UriageSyukeiOpensForACompanyWithoutASeasonFromToday()
+        Dim g = Gloval("953")
+        g.gdt_season = Date.MinValue
+        Using form As New syukei.Frm_uriage_syukei
+            form.SetValue(g)
+            form.Show()
+            Assert.Equal(Date.Today, Find(Of DateTimePicker)(form, "dtp_sdt").Value.Date)
+        End Using
+    End Sub
+
 End Class
