@@ -171,6 +171,8 @@ Partial Public Class FrmHassouYotei
             mtb_y.Text = DateTime.Today.Year.ToString()
             mtb_ms.Text = DateTime.Today.Month.ToString("00")
             mtb_me.Text = mtb_ms.Text
+            dtp_s.Text = DateTime.Today.ToString("yyyy/MM") & "/01"
+            dtp_e.Text = DateTime.Today.Date.ToString("yyyy/MM/dd")
         Else
             mtb_y.Text = GlovalValiable.ClsGloval.gdt_season.Year.ToString()
             mtb_ms.Text = GlovalValiable.ClsGloval.gdt_season.Month.ToString("00")
