@@ -198,4 +198,18 @@ Public Class YoyakuJobsTest
         Assert.Equal({"2"}, Db.Rows("SELECT row_no FROM Buy_detail WHERE company_cd = 'Y17'").Rows.Cast(Of DataRow).Select(Function(x) x(0).ToString).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub ThePlanListsThisMonthsLinesForACompanyWithoutASeason()
+        Company("Y18")
+        TwoLines("Y18")
+        Dim messages = Dialogs.CollectMessages()
+        Using form As New yoyaku.FrmHassouYotei
+            form.SetValue(New cls.Cls_GlovalValiable With {.gs_company = "Y18", .gdt_season = Date.MinValue})
+            form.Show()
+            Application.DoEvents()
+            Assert.Equal(2, Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list").ActiveSheet.RowCount)
+        End Using
+        Assert.DoesNotContain("日付の指定が間違っています。", messages)
+    End Sub
+
 End Class
