@@ -892,6 +892,7 @@ Public Class Frm_search_cust
                     ' at the latest.
                     If fps_list.Cells(rowint, colint).Locked = True Then
                         fp_list_KeyDown(sender, e)
+                        Return
                     End If
                     If fps_list.Columns(colint).Visible = False Then
                         fp_list_KeyDown(sender, e)
