@@ -737,6 +737,7 @@ Public Class Frm_syohin
                 ' hidden column 4 and continues to column 5.
                 If fps_list.Cells(row, col).Locked = True Then
                     fp_list_KeyDown(sender, e)
+                    Return
                 End If
                 If fps_list.Columns(col).Visible = False Then
                     fp_list_KeyDown(sender, e)
