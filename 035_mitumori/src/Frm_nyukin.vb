@@ -718,6 +718,7 @@ Public Class Frm_nyukin
                     ' A locked cell, such as the code of a saved row, is skipped by repeating the
                     ' move. The same applies to hidden columns below.
                     fp_list_KeyDown(sender, e)      '次のカラムへ移動
+                    Return
                 End If
 
                 If Me.fps_list.Columns(col).Visible = False Then
