@@ -24,7 +24,7 @@ Public Class Frm_jrenraku
         Me.fps_list.SelectionBackColor = gs_selectbackcolor
         Me.fps_list.SelectionForeColor = gs_selectforecolor
         ' The date range starts at the season start held in ClsGloval and ends today.
-        Me.dtp_ukes.Value = ClsGloval.gdt_season
+        Me.dtp_ukes.Value = If(ClsGloval.gdt_season = Nothing, DateTime.Today, ClsGloval.gdt_season)
         Me.dtp_ukee.Value = Date.Today.Date
 
 
