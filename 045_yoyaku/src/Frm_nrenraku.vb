@@ -31,7 +31,7 @@ Public Class Frm_nrenraku
         fps_list.SelectionBackColor = gs_selectbackcolor
         fps_list.SelectionForeColor = gs_selectforecolor
         '初期値
-        Me.dtp_ukes.Value = GlovalValiable.ClsGloval.gdt_season
+        Me.dtp_ukes.Value = If(GlovalValiable.ClsGloval.gdt_season = Nothing, DateTime.Today, GlovalValiable.ClsGloval.gdt_season)
         Me.dtp_ukee.Value = Date.Today.Date
         fps_list.RowCount = 0
         c.SearchKey(GlovalValiable.ClsGloval.gs_company)
