@@ -37,7 +37,7 @@ Public Class Frm_urenraku
         fps_list.SelectionBackColor = gs_selectbackcolor
         fps_list.SelectionForeColor = gs_selectforecolor
 
-        dtp_ukes.Value = ClsGloval.gdt_season
+        dtp_ukes.Value = If(ClsGloval.gdt_season = Nothing, DateTime.Today, ClsGloval.gdt_season)
         dtp_ukee.Value = DateTime.Today.Date
 
         ' Removes the sample row left from the designer.
