@@ -469,7 +469,7 @@ Public Class frm_kenbetu_syukei
         rb_hasou.Visible = ClsGloval.ClsUnit.Hassou
         'グローバル値を格納
 
-        txt_sdt.Text = ClsGloval.gdt_season.Date.ToString("yyyy/MM/dd")
+        txt_sdt.Text = If(ClsGloval.gdt_season = Nothing, DateTime.Today, ClsGloval.gdt_season).Date.ToString("yyyy/MM/dd")
         txt_edt.Text = DateTime.Today.Date.ToString("yyyy/MM/dd")
 
         fps_tiku.ActiveRowIndex = 0
