@@ -39,6 +39,8 @@ Partial Public Class frm_denprint
             mtb_y.Text = Date.Today.Year.ToString
             mtb_ms.Text = Date.Today.Month.ToString("00")
             mtb_me.Text = mtb_ms.Text
+            dtp_s.Text = Date.Today.ToString("yyyy/MM") & "/01"
+            dtp_e.Text = Date.Today.Date.ToString("yyyy/MM/dd")
         Else
             ' Start month comes from the season date and end month from today. Both are padded to
             ' two digits, so March gives "03".
@@ -48,7 +50,7 @@ Partial Public Class frm_denprint
             dtp_s.Text = ClsGloval.gdt_season.Date.ToString("yyyy/MM/dd")
             dtp_e.Text = Date.Today.Date.ToString("yyyy/MM/dd")
         End If
-        dtp_hidukes.Text = ClsGloval.gdt_season.Date.ToString("yyyy/MM/dd")
+        dtp_hidukes.Text = If(ClsGloval.gdt_season = Nothing, DateTime.Today, ClsGloval.gdt_season).Date.ToString("yyyy/MM/dd")
         dtp_hidukee.Text = Date.Today.Date.ToString("yyyy/MM/dd")
         '摘要コード取得
         GetTekiyo()
