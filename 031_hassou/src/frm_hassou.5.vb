@@ -255,11 +255,13 @@ Partial Public Class frm_hassou
 
 
         ' When no season is chosen, the year and both months come from today, and dtp_s and dtp_e
-        ' are not set.
+        ' run from the 1st of this month to today.
         If ClsGloval.gdt_season = Date.MinValue Then  '選択されていない場合
             mtb_y.Text = Today.Year.ToString      '当年(年)をセット
             mtb_ms.Text = Today.Month.ToString("00") '当月(月)をセット
             mtb_me.Text = mtb_ms.Text                '当月(月)をセット
+            dtp_s.Text = Today.ToString("yyyy/MM") & "/01"
+            dtp_e.Text = Today.Date.ToString("yyyy/MM/dd")
         Else                                    '選択された場合
             mtb_y.Text = ClsGloval.gdt_season.Year.ToString         '選択年をセット
             mtb_ms.Text = ClsGloval.gdt_season.Month.ToString("00")  '選択月をセット
@@ -270,7 +272,7 @@ Partial Public Class frm_hassou
 
         End If
 
-        dtp_hidukes.Text = ClsGloval.gdt_season.Date.ToString("yyyy/MM/dd") '選択日
+        dtp_hidukes.Text = If(ClsGloval.gdt_season = Nothing, DateTime.Today, ClsGloval.gdt_season).Date.ToString("yyyy/MM/dd") '選択日
         dtp_hidukee.Text = Today.Date.ToString("yyyy/MM/dd") ' 当日
 
         dtp_hassou.Text = Today.Date.ToString("yyyy/MM/dd") '発送日
