@@ -408,6 +408,8 @@ Partial Public Class frm_koguti_print
             mtb_y.Text = Today.Year.ToString
             mtb_ms.Text = (Today.Month).ToString("00")
             mtb_me.Text = mtb_ms.Text
+            dtp_s.Text = Today.ToString("yyyy/MM") & "/01"
+            dtp_e.Text = Today.Date.ToString("yyyy/MM/dd")
 
         Else
             mtb_y.Text = ClsGloval.gdt_season.Year.ToString
@@ -416,7 +418,7 @@ Partial Public Class frm_koguti_print
             dtp_s.Text = ClsGloval.gdt_season.Date.ToString("yyyy/MM/dd")
             dtp_e.Text = Today.Date.ToString("yyyy/MM/dd")
         End If
-        dtp_hidukes.Text = ClsGloval.gdt_season.Date.ToString("yyyy/MM/dd")
+        dtp_hidukes.Text = If(ClsGloval.gdt_season = Nothing, DateTime.Today, ClsGloval.gdt_season).Date.ToString("yyyy/MM/dd")
         dtp_hidukee.Text = Today.Date.ToString("yyyy/MM/dd")
         '条件のコンボをセット
         Call GetTekiyo()
