@@ -366,7 +366,7 @@ Partial Public Class FrmLookupUketukeEntry
 
     ''' <summary>
     ''' A gdt_season of MinValue means no season is set. In that case year and month come from
-    ''' today, with the same start and end month, and the date range boxes are left as they are.
+    ''' today, with the same start and end month, and the date range runs from the 1st of this month to today.
     ''' Otherwise the period runs from the season start to today.
     ''' </summary>
     Private Sub InitialSetup()
@@ -374,6 +374,8 @@ Partial Public Class FrmLookupUketukeEntry
             mtb_y.Text = DateTime.Today.Year.ToString
             mtb_ms.Text = DateTime.Today.Month.ToString("00")
             mtb_me.Text = mtb_ms.Text
+            dtp_s.Text = DateTime.Today.ToString("yyyy/MM") & "/01"
+            dtp_e.Text = DateTime.Today.Date.ToString("yyyy/MM/dd")
         Else
             mtb_y.Text = ClsGloval.gdt_season.Year.ToString
             mtb_ms.Text = ClsGloval.gdt_season.Month.ToString("00")
@@ -384,7 +386,7 @@ Partial Public Class FrmLookupUketukeEntry
             dtp_e.Text = DateTime.Today.Date.ToString("yyyy/MM/dd")
         End If
 
-        dtp_hidukes.Text = ClsGloval.gdt_season.Date.ToString("yyyy/MM/dd")
+        dtp_hidukes.Text = If(ClsGloval.gdt_season = Nothing, DateTime.Today, ClsGloval.gdt_season).Date.ToString("yyyy/MM/dd")
         dtp_hidukee.Text = DateTime.Today.Date.ToString("yyyy/MM/dd")
 
 
