@@ -990,6 +990,8 @@ Public Class Frm_tuiseki_itiran
             mtb_y.Text = Date.Today.Year.ToString
             mtb_ms.Text = Date.Today.Month.ToString("00")
             mtb_me.Text = mtb_ms.Text
+            dtp_s.Text = Date.Today.ToString("yyyy/MM") & "/01"
+            dtp_e.Text = Date.Today.Date.ToString("yyyy/MM/dd")
         Else
             mtb_y.Text = ClsGloval.gdt_season.Year.ToString
             mtb_ms.Text = ClsGloval.gdt_season.Month.ToString("00")
@@ -999,7 +1001,7 @@ Public Class Frm_tuiseki_itiran
         End If
 
 
-        dtp_hidukes.Text = ClsGloval.gdt_season.Date.ToString("yyyy/MM/dd")
+        dtp_hidukes.Text = If(ClsGloval.gdt_season = Nothing, DateTime.Today, ClsGloval.gdt_season).Date.ToString("yyyy/MM/dd")
         dtp_hidukee.Text = Date.Today.Date.ToString("yyyy/MM/dd")
 
         GetTekiyo()
