@@ -1041,13 +1041,15 @@ Public Class Frm_MailSyokai
     Private Sub InitialSetup()
 
 
-        ' Without a season date, the month range is the current month only and the date boxes stay
-        ' empty. With one, the range runs from the season month to the current month, both in the
-        ' season year.
+        ' Without a season date, the month range is the current month only and the date range runs
+        ' from the 1st of this month to today. With one, the range runs from the season month to the
+        ' current month, both in the season year.
         If GlovalValiable.ClsGloval.gdt_season = DateTime.MinValue Then
             Me.mtb_y.Text = DateTime.Today.Year.ToString
             Me.mtb_ms.Text = DateTime.Today.Month.ToString("00")
             Me.mtb_me.Text = Me.mtb_ms.Text
+            Me.dtp_s.Text = DateTime.Today.ToString("yyyy/MM") & "/01"
+            Me.dtp_e.Text = DateTime.Today.Date.ToString("yyyy/MM/dd")
         Else
             Me.mtb_y.Text = GlovalValiable.ClsGloval.gdt_season.Year.ToString
             Me.mtb_ms.Text = GlovalValiable.ClsGloval.gdt_season.Month.ToString("00")
@@ -1057,8 +1059,8 @@ Public Class Frm_MailSyokai
             Me.dtp_e.Text = DateTime.Today.Date.ToString("yyyy/MM/dd")
         End If
 
-        ' With no season date this gives "0001/01/01".
-        Me.dtp_hidukes.Text = GlovalValiable.ClsGloval.gdt_season.Date.ToString("yyyy/MM/dd")
+        ' With no season date this starts today.
+        Me.dtp_hidukes.Text = If(GlovalValiable.ClsGloval.gdt_season = Nothing, DateTime.Today, GlovalValiable.ClsGloval.gdt_season).Date.ToString("yyyy/MM/dd")
         Me.dtp_hidukee.Text = DateTime.Today.Date.ToString("yyyy/MM/dd")
 
 
