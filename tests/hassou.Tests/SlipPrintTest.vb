@@ -44,4 +44,18 @@ Public Class SlipPrintTest
         Assert.Equal("1", Db.Scalar("SELECT print_flg FROM Buy_detail WHERE company_cd = '312' AND Denno = 31201"))
     End Sub
 
+    <Fact>
+    Public Sub OpensForACompanyWithoutASeasonListingThisMonth()
+        Order("930", 93001, "101", "NO SEASON")
+        Dim messages = Dialogs.CollectMessages()
+        ProgramSettings.PointAtTestDatabase("hassou", "TAKUHAIPConnectionString")
+        Using form As New hassou.frm_denprint With {.is_querykbn = "0"}
+            form.SetValue(New cls.Cls_GlovalValiable With {.gs_company = "930"})
+            form.Show()
+            Application.DoEvents()
+            Assert.Equal(1, Ui.Find(Of FpSpread)(form, "fp_list").ActiveSheet.RowCount)
+        End Using
+        Assert.Empty(messages)
+    End Sub
+
 End Class
