@@ -495,9 +495,10 @@ Public Class Frm_todoke_print
                         calendar.idt_selectDate = Convert.ToDateTime(fps_list.Cells(e.Row, 11).Value)
                     End If
 
-                    ' The chosen date is written to whatever row is active when a day is clicked.
-                    ' That row is set just above.
-                    AddHandler calendar.Click_day, AddressOf kibodt_select
+                    ' The calendar is modeless, so e.Row is captured here and the picked day is
+                    ' written to it even if the active row changes while the calendar is open.
+                    Dim ln_calrow As Integer = e.Row
+                    AddHandler calendar.Click_day, Sub(dt As DateTime) kibodt_select(dt, ln_calrow)
                     calendar.Show()
                 Case 3
                     '商品選択button
@@ -563,8 +564,8 @@ Public Class Frm_todoke_print
         End With
 
     End Sub
-    Private Sub kibodt_select(dt As DateTime)
-        fps_list.Cells(fps_list.ActiveRowIndex, 11).Value = dt.ToString("yyyy/MM/dd")
+    Private Sub kibodt_select(dt As DateTime, row As Integer)
+        fps_list.Cells(row, 11).Value = dt.ToString("yyyy/MM/dd")
 
     End Sub
 
