@@ -96,7 +96,8 @@ Partial Public Class Frm_mailImport
 
         Dim dbConn As System.Data.OleDb.OleDbConnection
 
-        ' In month mode both months share the year in mtb_y.
+        ' In month mode both months share the year in mtb_y (an end month before the start month is
+        ' taken from the following year).
         If rb_dt1.Checked = True Then
             Try
                 ' 月初算出
@@ -108,7 +109,9 @@ Partial Public Class Frm_mailImport
             End Try
             ' 月末日算出( 月末算出関数 )
             Try
-                Call calcCommon.GetMatujitu(DateTime.Parse(mtb_y.Text & "/" & mtb_me.Text & "/01"), idt_e)
+                Dim dt_me As DateTime = DateTime.Parse(mtb_y.Text & "/" & mtb_me.Text & "/01")
+                If dt_me < idt_s Then dt_me = dt_me.AddYears(1)
+                Call calcCommon.GetMatujitu(dt_me, idt_e)
             Catch ex As Exception
                 MessageBox.Show("日付の指定が間違っています。")
                 mtb_y.Focus()
@@ -117,9 +120,9 @@ Partial Public Class Frm_mailImport
             ' 月末日付変換(年月のみ設定してるため)
             Try
                 ' Only the day of idt_e is kept from the month-end step; it is combined with the
-                ' entered year and end month, at midnight. Start month 4 and end month 6 give the
+                ' end month's year and month, at midnight. Start month 4 and end month 6 give the
                 ' 1st of month 4 through the 30th of month 6.
-                idt_e = DateTime.Parse(mtb_y.Text & "/" & mtb_me.Text & "/" & idt_e.Day.ToString)
+                idt_e = DateTime.Parse(idt_e.Year.ToString & "/" & mtb_me.Text & "/" & idt_e.Day.ToString)
             Catch ex As Exception
                 MessageBox.Show("日付の指定が間違っています。")
                 mtb_y.Focus()
