@@ -32,6 +32,7 @@ Partial Public Class FrmHassouYotei
                 mtb_y.Focus()
                 Return False
             End If
+            If dte < dts Then dte = dte.AddYears(1)
             sql &= "and Buy.den_toroku_dt between " & P(dts.ToString("yyyy/MM/dd")) & " and " & P(dte.AddMonths(1).AddDays(-1).ToString("yyyy/MM/dd")) & " " & vbCrLf
         Else
             If Not Date.TryParse(dtp_s.Text, dts) OrElse Not Date.TryParse(dtp_e.Text, dte) Then
