@@ -185,7 +185,7 @@ Public Class Frm_entry_seikyudt
         query_str1 = query_str1 & "( Buy.Denno = v_syohin_detail.Denno ) and ( Buy.den_toroku_dt = v_syohin_detail.den_toroku_dt ) and " & vbCrLf
         query_str1 = query_str1 & "( s.company_cd = t_seikyu.company_cd ) and ( s.seikyu_no = t_seikyu.seikyu_no ) and " & vbCrLf
         query_str1 = query_str1 & "( s.seikyu_reg_dt = t_seikyu.seikyu_reg_dt ) ) + " & vbCrLf
-        query_str1 = query_str1 & "( SELECT SUM(v_syohin_detail.Soryo) FROM Buy, t_seikyu as s, v_syohin_detail " & vbCrLf
+        query_str1 = query_str1 & "( SELECT SUM(isnull(v_syohin_detail.Soryo,0)) FROM Buy, t_seikyu as s, v_syohin_detail " & vbCrLf
         query_str1 = query_str1 & "WHERE ( s.company_cd = Buy.company_cd ) and ( s.seikyu_no = Buy.seikyu_no ) and" & vbCrLf
         query_str1 = query_str1 & "( s.seikyu_reg_dt = Buy.seikyu_reg_dt ) and ( Buy.company_cd = v_syohin_detail.company_cd ) and " & vbCrLf
         query_str1 = query_str1 & "( Buy.Denno = v_syohin_detail.Denno ) and ( Buy.den_toroku_dt = v_syohin_detail.den_toroku_dt ) and " & vbCrLf
