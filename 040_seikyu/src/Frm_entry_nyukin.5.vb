@@ -117,7 +117,7 @@ Partial Public Class Frm_entry_nyukin
 
         ls_sql = "SELECT Top 1 t_seikyu.seikyu_no, t_seikyu.seikyu_reg_dt, t_seikyu.nyukin_cd, " & vbCrLf
         ls_sql = ls_sql & "t_seikyu.nyukin_dt, t_seikyu.nyukin_amount, t_seikyu.nyukin_kakutei_flg, " & vbCrLf
-        ls_sql = ls_sql & "ISNULL( ( SELECT sum(isnull(buy_detail.Syohin_amount1,0) + isnull( buy_detail.Syohin_amount2, 0) + isnull(buy_detail.Syohin_amount3,0) + buy_detail.Soryo) " & vbCrLf
+        ls_sql = ls_sql & "ISNULL( ( SELECT sum(isnull(buy_detail.Syohin_amount1,0) + isnull( buy_detail.Syohin_amount2, 0) + isnull(buy_detail.Syohin_amount3,0) + isnull(buy_detail.Soryo,0)) " & vbCrLf
         ls_sql = ls_sql & "FROM Buy, buy_detail " & vbCrLf
         ls_sql = ls_sql & "WHERE Buy.company_cd = buy_detail.company_cd and " & vbCrLf
         ls_sql = ls_sql & "Buy.Denno = buy_detail.Denno and " & vbCrLf
