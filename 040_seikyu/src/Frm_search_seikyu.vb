@@ -159,12 +159,12 @@ Public Class Frm_search_seikyu
 
         sqlstr = "SELECT Buy.seikyu_cd, Customer.Customer_name, Customer.Customer_zip, Customer.Customer_add1, " & vbCrLf
         sqlstr += "Customer.Customer_add2, Customer.Customer_add3, Customer.Customer_tel, m_company.company_name, " & vbCrLf
-        sqlstr += "sum(v_syohin_detail.Soryo) as soryo, sum(v_syohin_detail.Syohin_amount1 + v_syohin_detail.Soryo) as amount, " & vbCrLf
+        sqlstr += "sum(v_syohin_detail.Soryo) as soryo, sum(v_syohin_detail.Syohin_amount1 + isnull(v_syohin_detail.Soryo,0)) as amount, " & vbCrLf
         ' Tax is computed on the grouped total only when tax_kbn is '0'. The total is widened to
         ' numeric(15,3), multiplied by tax_rates, then passed through dbo.hasusyori with the
         ' company's hasusyori_kbn. Any other tax_kbn yields 0.
         sqlstr += "CASE m_company.tax_kbn WHEN '0' THEN dbo.hasusyori(m_company.hasusyori_kbn, " & vbCrLf
-        sqlstr += "CAST(sum(v_syohin_detail.Syohin_amount1 + v_syohin_detail.Soryo) AS numeric(15, 3)) * m_company.tax_rates) " & vbCrLf
+        sqlstr += "CAST(sum(v_syohin_detail.Syohin_amount1 + isnull(v_syohin_detail.Soryo,0)) AS numeric(15, 3)) * m_company.tax_rates) " & vbCrLf
         sqlstr += "ELSE 0 END as tax " & vbCrLf
         sqlstr += "FROM Buy, Customer, v_syohin_detail, m_company " & vbCrLf
         sqlstr += "WHERE ( Buy.company_cd = Customer.company_cd ) and ( Buy.seikyu_cd = Customer.Customer_id ) and " & vbCrLf
@@ -1254,7 +1254,7 @@ Public Class Frm_search_seikyu
             ' check above limits to this run.
             sqlstr += "SET seikyu_amount = isnull( " & vbCrLf
             sqlstr += "( select sum(v_syohin_detail.Syohin_amount1 + " & vbCrLf
-            sqlstr += "			v_syohin_detail.Soryo) as amount" & vbCrLf
+            sqlstr += "			isnull(v_syohin_detail.Soryo,0)) as amount" & vbCrLf
             sqlstr += "FROM v_syohin_detail INNER JOIN " & vbCrLf
             sqlstr += "Buy ON " & vbCrLf
             sqlstr += "v_syohin_detail.Denno = Buy.Denno AND " & vbCrLf
