@@ -170,6 +170,32 @@ Public Class YoyakuRenrakuTest
     End Sub
 
     <Fact>
+    Public Sub ThePaymentMailOfAnInvoiceWithoutCarriageStatesItsGoodsTotal()
+        Company("940")
+        Dim id = Template("4", "入金940", "ご入金ありがとうございます", "ご請求額【請求金額】円", "001")
+        Dim regdt = Date.Today.AddHours(9)
+        Db.Exec("INSERT INTO t_seikyu (company_cd, seikyu_no, seikyu_reg_dt, seikyu_cd, seikyu_dt, seikyu_print_flg, nyukin_cd, nyukin_dt, nyukin_amount, nyukin_kakutei_flg, nrenraku_flg, tax_kbn, nebiki_amount, nhina_id) " &
+                "VALUES ('940', 9401, @p0, 1, @p1, '2', '001', @p1, 3000, '1', '0', '1', 0, @p2)", regdt, Date.Today.AddDays(-1), id)
+        Db.Exec("INSERT INTO Buy (Denno, den_toroku_dt, company_cd, Customer_id, Customer_name, seikyu_no, seikyu_reg_dt) VALUES (9401, @p0, '940', 1, N'山田花子', 9401, @p1)", Date.Today, regdt)
+        Db.Exec("INSERT INTO Buy_detail (Denno, den_toroku_dt, row_no, sort_no, company_cd, Customer_id, Customer_name, syohin_name1, Syohin_amount1, dentype) VALUES (9401, @p0, 1, 1, '940', 1, N'山田花子', N'りんご', 3000, '1')", Date.Today)
+        Dim messages = Dialogs.CollectMessages()
+
+        Dim received = Mails(Sub()
+                                 Using form As New yoyaku.Frm_nrenraku
+                                     form.SetValue(New cls.Cls_GlovalValiable With {.gs_company = "940", .gdt_season = Date.Today.AddDays(-10)})
+                                     form.Show()
+                                     Application.DoEvents()
+                                     Press(form, "cb_search")
+                                     Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list").ActiveSheet.Cells(0, 0).Value = True
+                                     Press(form, "cb_exec")
+                                 End Using
+                             End Sub)
+
+        Assert.Single(received)
+        Assert.Contains("ご請求額3,000円", received(0).MainText)
+    End Sub
+
+    <Fact>
     Public Sub AWebOrderGetsItsReceiptMail()
         Company("Y53")
         Dim id = Template("6", "受付Y53", "ご注文を受け付けました", "web注文番号【web注文番号】を受け付けました。")
