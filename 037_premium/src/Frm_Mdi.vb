@@ -1723,7 +1723,8 @@ Public Class Frm_Mdi
                     F.idt_selectDate = fps_list.Cells(e.Row, 0).Value
                 End If
 
-                AddHandler F.Click_day, AddressOf SetDateOfCalendar
+                Dim ln_calrow As Integer = e.Row
+                AddHandler F.Click_day, Sub(dt As Date) SetDateOfCalendar(dt, ln_calrow)
                 F.Show()
 
 
@@ -1739,19 +1740,19 @@ Public Class Frm_Mdi
 
     End Sub
     ''' <summary>
-    ''' The date goes to the active row, which CellClick has set, and is stored as "yyyy/MM/dd" text
+    ''' The date goes to the row whose button opened the calendar, and is stored as "yyyy/MM/dd" text
     ''' that CDate reads back later.
     ''' </summary>
-    Private Sub SetDateOfCalendar(ByVal dt As Date)
+    Private Sub SetDateOfCalendar(ByVal dt As Date, ByVal row As Integer)
 
-        fps_list.Cells(fps_list.ActiveRowIndex, 0).Value = dt.ToString("yyyy/MM/dd")
+        fps_list.Cells(row, 0).Value = dt.ToString("yyyy/MM/dd")
 
         mod_flg = True
 
 
-        fps_list.Cells(fps_list.ActiveRowIndex, 6).Value = 1
+        fps_list.Cells(row, 6).Value = 1
 
-        fps_list.SetActiveCell(fps_list.ActiveRowIndex, 2)
+        fps_list.SetActiveCell(row, 2)
 
     End Sub
     Private Sub fp_list_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles fp_list.CellClick
