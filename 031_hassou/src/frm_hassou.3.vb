@@ -665,9 +665,9 @@ Partial Public Class frm_hassou
                 dlg.idt_selectDate = Convert.ToDateTime(fps_list.Cells(e.Row, 1).Value)
 
             End If
-            ' detail_dataset writes into the active row, which fp_list_CellClick sets when the row
-            ' is clicked.
-            AddHandler dlg.Click_day, AddressOf detail_dataset
+            ' detail_dataset writes into the row whose button opened the calendar.
+            Dim ll_calrow As Integer = e.Row
+            AddHandler dlg.Click_day, Sub(dt As Date) detail_dataset(dt, ll_calrow)
 
             'カレンダーフォームの表示
             dlg.Show()
@@ -758,12 +758,12 @@ Partial Public Class frm_hassou
         End If
     End Sub
 
-    Private Sub detail_dataset(dt As Date)
-        fps_list.Cells(fps_list.ActiveRowIndex, 1).Value = dt.ToString("yyyy/MM/dd")
+    Private Sub detail_dataset(dt As Date, row As Integer)
+        fps_list.Cells(row, 1).Value = dt.ToString("yyyy/MM/dd")
         ' The picked date is kept as the default for rows ticked later in column 0; until a date
         ' is picked it holds DateTime's default value.
         idt_date = dt
-        fps_list.Cells(fps_list.ActiveRowIndex, 33).Value = 1
+        fps_list.Cells(row, 33).Value = 1
 
     End Sub
 
