@@ -365,10 +365,9 @@ Public Class FrmYoyakuJokyoDetail
                     frm_cld.idt_selectDate = Convert.ToDateTime(fps_list.Cells(e.Row, 13).Value)
                 End If
 
-                ' detail_dataset writes to whichever row is active when a day is picked. The
-                ' calendar is modeless, so clicking another row first changes which row gets the
-                ' date.
-                AddHandler frm_cld.Click_day, AddressOf detail_dataset
+                ' The calendar is modeless; detail_dataset writes to the row whose button opened it.
+                Dim cal_row As Integer = e.Row
+                AddHandler frm_cld.Click_day, Sub(dt As Date) detail_dataset(dt, cal_row)
 
                 frm_cld.Show()
 
@@ -566,13 +565,13 @@ Public Class FrmYoyakuJokyoDetail
         Return True
     End Function
 
-    Private Sub detail_dataset(ByVal dt As Date)
+    Private Sub detail_dataset(ByVal dt As Date, ByVal row As Integer)
         ' The date is stored as 'yyyy/MM/dd' text, and ue_update converts it back with
         ' Convert.ToDateTime.
-        fps_list.Cells(fps_list.ActiveRowIndex, 13).Value = dt.ToString("yyyy/MM/dd")
+        fps_list.Cells(row, 13).Value = dt.ToString("yyyy/MM/dd")
         ' The picked date becomes the default for later ticks.
         idt_date = dt
-        fps_list.Cells(fps_list.ActiveRowIndex, 15).Value = 1
+        fps_list.Cells(row, 15).Value = 1
         mod_flg = True
     End Sub
 
@@ -583,7 +582,7 @@ Public Class FrmYoyakuJokyoDetail
         If e.RowHeader = True Then Exit Sub
         If e.ColumnHeader = True Then Exit Sub
 
-        ' The clicked row becomes active, so detail_dataset and the remarks button act on it.
+        ' The clicked row becomes active, so the remarks button acts on it.
         Me.fps_list.ActiveRowIndex = e.Row
         '********************************************
         'Purpose : 配達希望プレビューを表示する（時間指定、配達希望が備考にある場合のみ）
