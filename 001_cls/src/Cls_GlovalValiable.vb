@@ -4,9 +4,6 @@
 Public Class Cls_GlovalValiable
 
     Public Enum EnumTaxKbn
-        AUTO = 0
-        globaltaxKbn_keisan = 0
-        節単位 = 0
         sotosei = 0
         uchisei = 1
     End Enum

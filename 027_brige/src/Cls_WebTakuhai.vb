@@ -674,8 +674,8 @@ Public Class Cls_WebTakuhai
         End If
 
         Dim tax_kbn As String
-        ' An AUTO tax setting is stored as "0" and any other setting as "1".
-        If ClsGloval.gs_taxkbn = cls.Cls_GlovalValiable.EnumTaxKbn.AUTO Then
+        ' An outside-tax (sotosei) setting is stored as "0" and any other setting as "1".
+        If ClsGloval.gs_taxkbn = cls.Cls_GlovalValiable.EnumTaxKbn.sotosei Then
             tax_kbn = "0"
         Else
             tax_kbn = "1"

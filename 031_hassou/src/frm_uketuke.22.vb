@@ -217,9 +217,9 @@ Partial Public Class frm_uketuke
         If ls_tax_rates = "" Or ls_tax_rates Is Nothing Then
             ls_tax_rates = ClsGloval.gde_tax.ToString
         End If
-        ' "0" when the global tax setting is the calculate mode, "1" for any other mode.
+        ' "0" when the global tax setting is sotosei, "1" for any other mode.
         If ls_tax_kbn = "" Or ls_tax_kbn Is Nothing Then
-            If ClsGloval.gs_taxkbn = cls.Cls_GlovalValiable.EnumTaxKbn.globaltaxKbn_keisan Then
+            If ClsGloval.gs_taxkbn = cls.Cls_GlovalValiable.EnumTaxKbn.sotosei Then
                 ls_tax_kbn = "0"  'グローバル変数の品目税率計算区分　0=計算;(0以外)=端数処理
             Else
                 ls_tax_kbn = "1"  'グローバル変数の品目税率計算区分　0=計算;(0以外)=端数処理

@@ -1054,9 +1054,9 @@ Public Class Frm_search_seikyu
 
         '消費税区分を確認
         Dim hasusyori As String = "1"
-        ' tax_kbn is stored as "0" for 節単位 and "1" otherwise. hasusyori_kbn comes from the company
+        ' tax_kbn is stored as "0" for sotosei and "1" otherwise. hasusyori_kbn comes from the company
         ' record and stays "0" if that lookup finds nothing.
-        If ClsGloval.gs_taxkbn = cls.Cls_GlovalValiable.EnumTaxKbn.節単位 Then
+        If ClsGloval.gs_taxkbn = cls.Cls_GlovalValiable.EnumTaxKbn.sotosei Then
             hasusyori = "0"
         Else
             hasusyori = "1"
