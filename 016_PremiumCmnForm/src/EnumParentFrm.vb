@@ -8,6 +8,4 @@ Public Enum EnumParentFrm
     Uketuke = 1
     ''' <summary>注文書</summary>
     Chumonsyo = 2
-    ' the name 026 writes
-    Syori = 1
 End Enum

@@ -19,7 +19,4 @@ Public Enum EnumSearchType
     CustKanaSearch = 6
     ''' <summary>得意先メモ検索</summary>
     CustMemoSearch = 7
-    ' the names 026 writes
-    OldIrai = 0
-    type_tourokuname = 1
 End Enum

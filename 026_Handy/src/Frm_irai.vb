@@ -167,7 +167,7 @@ Public Class Frm_irai
 
     End Sub
 
-    Private Sub ue_LookupCust(Optional data As String = "", Optional kbn As EnumSearchType = EnumSearchType.OldIrai)
+    Private Sub ue_LookupCust(Optional data As String = "", Optional kbn As EnumSearchType = EnumSearchType.IraiDefSearch)
 
         Dim Frm As New FrmLookupCust
         Frm.SetValue(ClsGloval)

@@ -157,7 +157,7 @@ Public Class Frm_todoke
 
     End Sub
 
-    Private Sub ue_LookupCust(Optional ByVal data As String = "", Optional ByVal kbn As EnumSearchType = EnumSearchType.type_tourokuname)
+    Private Sub ue_LookupCust(Optional ByVal data As String = "", Optional ByVal kbn As EnumSearchType = EnumSearchType.IraiTodokeSearch)
         Dim frm = New FrmLookupCust
         frm.SetValue(ClsGloval)
         frm.ii_custkbn = kbn

@@ -788,7 +788,7 @@ Partial Public Class Uct_cust
     Private Sub cb_seikyu_Click(sender As System.Object, e As System.EventArgs) Handles cb_seikyu.Click
         Dim ofrm = New PremiumCmnForm.FrmLookupSeikyu
         ofrm.SetValue(Mod_variable.ClsGloval)
-        ofrm.ParentFrm = EnumParentFrm.Syori
+        ofrm.ParentFrm = EnumParentFrm.Uketuke
 
         AddHandler ofrm.Select_Customer, AddressOf Select_Customer
         ofrm.ShowDialog()

@@ -1192,7 +1192,7 @@ Public Class uc_irai
     ''' お客様検索
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub ue_LookupCust(Optional data As String = "", Optional kbn As EnumSearchType = 0)
+    Private Sub ue_LookupCust(Optional data As String = "", Optional kbn As EnumSearchType = EnumSearchType.IraiDefSearch)
 
         Dim LookupCust As New FrmLookupCust
         LookupCust.SetValue(ClsGloval)
