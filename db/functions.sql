@@ -49,7 +49,7 @@ BEGIN
 END
 GO
 
--- The product view before RegistX's updates (RegistX ALTERs it, cls_update.20/.13/.11/.5).
+-- The product view before RegistX's updates (RegistX ALTERs it, cls_update.CreateServerType, .Dmf2, .CreateTakuhai2011_2 and .V8CreateTable2).
 CREATE VIEW [dbo].[v_syohin_detail]
  AS
  SELECT          dbo.Buy_detail.Denno, dbo.Buy_detail.den_toroku_dt, dbo.Buy_detail.row_no, 
@@ -124,7 +124,7 @@ BEGIN
 END
 GO
 
--- RegistX ALTERs this trigger (cls_update.11) with its body.
+-- RegistX ALTERs this trigger (cls_update.CreateTakuhai2011_2) with its body.
 CREATE TRIGGER [dbo].[trg_syohin_up] ON [dbo].[Buy_detail]
 FOR INSERT, UPDATE
 AS
@@ -133,7 +133,7 @@ BEGIN
 END
 GO
 
--- Deleting a company deletes its rows in the base tables; RegistX ALTERs it (cls_update.16) for its own tables.
+-- Deleting a company deletes its rows in the base tables; RegistX ALTERs it (cls_update.CreateTakuhai2010_2) for its own tables.
 CREATE TRIGGER [dbo].[trg_delete_company] ON [dbo].[m_company]
 AFTER DELETE
 AS
@@ -146,7 +146,7 @@ BEGIN
 END
 GO
 
--- RegistX ALTERs this procedure (cls_update.5) with its body.
+-- RegistX ALTERs this procedure (cls_update.V8CreateTable2) with its body.
 CREATE PROCEDURE [dbo].[Ryosyusyo]
 	@com nvarchar(10)
 AS
