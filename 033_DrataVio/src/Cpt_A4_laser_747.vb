@@ -817,7 +817,7 @@ Public Class Cpt_A4_laser_747
             If skts <> "" Then
                 Dim gc As New GrapeCity.Win.BarCode.GcBarCode
                 ' This is CODABAR with a check digit and the caption shown.
-                gc.Type = GrapeCity.Win.BarCode.ValueType.BarType.CodaBar
+                gc.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW7
                 gc.Unit = Unit.Millimeter
                 gc.BarSize = New BarSize(35, 10)
                 gc.MessageFont = New Font("ＭＳ ゴシック", 10)
@@ -875,7 +875,7 @@ Public Class Cpt_A4_laser_747
             If toiawase <> "" Then
                 '問い合わせ番号バーコード
                 Dim gc As New GrapeCity.Win.BarCode.GcBarCode
-                gc.Type = GrapeCity.Win.BarCode.ValueType.BarType.Code_39
+                gc.Type = GrapeCity.Win.BarCode.ValueType.BarType.Code39
                 ' This is Code 39 with no check digit. The value is the raw toiawase with "A" on
                 ' each side, not the dashed text drawn above.
                 gc.Value = "A" & row("toiawase").ToString & "A"
@@ -1144,7 +1144,7 @@ Public Class Cpt_A4_laser_747
             ' The customer-code QR uses error level L, the extended model and no caption. Its 35 x
             ' 35 mm symbol is scaled into a 15 x 15 mm box.
             Dim qrdata As New GrapeCity.Win.BarCode.GcBarCode
-            qrdata.Type = GrapeCity.Win.BarCode.ValueType.BarType.QR_Code
+            qrdata.Type = GrapeCity.Win.BarCode.ValueType.BarType.QRCode
             qrdata.QRCode.ErrorLevel = GrapeCity.Win.BarCode.Options.QRCode.EnumErrorLevel.L
             qrdata.QRCode.Model = GrapeCity.Win.BarCode.Options.QRCode.EnumModel.ExtendedMode
             qrdata.Unit = Unit.Millimeter
@@ -1226,7 +1226,7 @@ Public Class Cpt_A4_laser_747
 
             'QRコード-左側(引受用)
             Dim ypriqr As New GrapeCity.Win.BarCode.GcBarCode
-            ypriqr.Type = GrapeCity.Win.BarCode.ValueType.BarType.QR_Code
+            ypriqr.Type = GrapeCity.Win.BarCode.ValueType.BarType.QRCode
             ypriqr.QRCode.ErrorLevel = GrapeCity.Win.BarCode.Options.QRCode.EnumErrorLevel.L
             ' The version is fixed at 4, so the string from CreateQrString must fit a version-4
             ' symbol at error level L.

@@ -303,7 +303,7 @@ Public Class Cpt_A4_laser_780
                 'バーコード 上の小さい方
                 Dim bar As New GrapeCity.Win.BarCode.GcBarCode
                 bar.Type = GrapeCity.Win.BarCode.ValueType.BarType.Code128
-                bar.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+                bar.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 bar.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(35, 10)
                 bar.CheckDigit = True
                 bar.Message = False
@@ -792,10 +792,10 @@ Public Class Cpt_A4_laser_780
             'バーコード 右上
             Dim qrcd As New GrapeCity.Win.BarCode.GcBarCode
             qrcd.Type = GrapeCity.Win.BarCode.ValueType.BarType.QRCode
-            qrcd.QRCode.ErrorLevel = GrapeCity.Win.BarCode.Options.QRCode.EnumErrorLevel.Medium
+            qrcd.QRCode.ErrorLevel = GrapeCity.Win.BarCode.Options.QRCode.EnumErrorLevel.M
             qrcd.QRCode.Version = 4
             qrcd.QRCode.Model = GrapeCity.Win.BarCode.Options.QRCode.EnumModel.Model2
-            qrcd.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+            qrcd.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
             qrcd.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(35, 35)
             qrcd.Message = False
 
@@ -841,7 +841,7 @@ Public Class Cpt_A4_laser_780
                 ' The Code39 value wraps toiawase in "A" on both sides. The same wrapping is used
                 ' for the barcode on the lower label.
                 bar3.Value = "A" & DR.Item("toiawase").ToString & "A"
-                bar3.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+                bar3.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 bar3.CheckDigit = False
                 bar3.MessageFont = New System.Drawing.Font("ＭＳ ゴシック", 8)
                 bar3.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(62, 12.2F)
@@ -1010,10 +1010,10 @@ Public Class Cpt_A4_laser_780
             'バーコード 左下
             Dim qrcd2 As New GrapeCity.Win.BarCode.GcBarCode
             qrcd2.Type = GrapeCity.Win.BarCode.ValueType.BarType.QRCode
-            qrcd2.QRCode.ErrorLevel = GrapeCity.Win.BarCode.Options.QRCode.EnumErrorLevel.Medium
+            qrcd2.QRCode.ErrorLevel = GrapeCity.Win.BarCode.Options.QRCode.EnumErrorLevel.M
             qrcd2.QRCode.Version = 4
             qrcd2.QRCode.Model = GrapeCity.Win.BarCode.Options.QRCode.EnumModel.Model2
-            qrcd2.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+            qrcd2.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
             qrcd2.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(35, 35)
             qrcd2.Message = False
 
@@ -1133,7 +1133,7 @@ Public Class Cpt_A4_laser_780
                 Dim bar4 As New GrapeCity.Win.BarCode.GcBarCode
                 bar4.Type = GrapeCity.Win.BarCode.ValueType.BarType.Code39
                 bar4.Value = "A" & DR.Item("toiawase").ToString & "A"
-                bar4.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+                bar4.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 bar4.CheckDigit = False
                 bar4.MessageFont = New System.Drawing.Font("ＭＳ ゴシック", 8)
                 bar4.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(62, 12.2F)

@@ -258,7 +258,7 @@ Public Class Cpt_A4_laser_782
                 '仕分けコード
                 Dim _cbc2 As GrapeCity.Win.BarCode.GcBarCode = New GrapeCity.Win.BarCode.GcBarCode()
                 _cbc2.Type = GrapeCity.Win.BarCode.ValueType.BarType.CustomerCodeC
-                _cbc2.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Mm
+                _cbc2.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 _cbc2.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(35, 10)
                 _cbc2.CheckDigit = True
                 _cbc2.Message = False
@@ -658,7 +658,7 @@ Public Class Cpt_A4_laser_782
             _cbc.QRCode.ErrorLevel = GrapeCity.Win.BarCode.Options.QRCode.EnumErrorLevel.L
             _cbc.QRCode.Version = 4
             _cbc.QRCode.Model = GrapeCity.Win.BarCode.Options.QRCode.EnumModel.Model2
-            _cbc.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Mm
+            _cbc.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
             _cbc.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(35, 35)
             _cbc.Message = False
             ' cool_kbn "1" and "2" each set one of the two flag arguments; every other value
@@ -755,7 +755,7 @@ Public Class Cpt_A4_laser_782
                 ' hyphens. It is drawn at 12 + 86 = 98 mm across and -13 + 100.7 = 87.7 mm down,
                 ' at 62 × 12.2 mm, the same as BarSize.
                 _cbc2.Value = "A" & drowMoto.Item("toiawase").ToString & "A"
-                _cbc2.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Mm
+                _cbc2.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 _cbc2.CheckDigit = False
                 Dim _font2 As New System.Drawing.Font("ＭＳ ゴシック", 8)
                 _cbc2.MessageFont = _font2
@@ -923,7 +923,7 @@ Public Class Cpt_A4_laser_782
             _cbc4.QRCode.ErrorLevel = GrapeCity.Win.BarCode.Options.QRCode.EnumErrorLevel.L
             _cbc4.QRCode.Version = 4
             _cbc4.QRCode.Model = GrapeCity.Win.BarCode.Options.QRCode.EnumModel.Model2
-            _cbc4.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Mm
+            _cbc4.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
             _cbc4.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(35, 35)
             _cbc4.Message = False
             Select Case drowMoto.Item("cool_kbn").ToString
@@ -1049,7 +1049,7 @@ Public Class Cpt_A4_laser_782
                 Dim _cbc5 As GrapeCity.Win.BarCode.GcBarCode = New GrapeCity.Win.BarCode.GcBarCode()
                 _cbc5.Type = GrapeCity.Win.BarCode.ValueType.BarType.Code39
                 _cbc5.Value = "A" & drowMoto.Item("toiawase").ToString & "A"
-                _cbc5.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Mm
+                _cbc5.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 _cbc5.CheckDigit = False
                 Dim _font5 As New System.Drawing.Font("ＭＳ ゴシック", 8)
                 _cbc5.MessageFont = _font5

@@ -661,7 +661,7 @@ Public Class Cpt_A4_laser_785
                 End If
                 If checktext <> "" Then
                     Dim gcbarcode As New GrapeCity.Win.BarCode.GcBarCode()
-                    gcbarcode.Type = GrapeCity.Win.BarCode.ValueType.BarType.CodeNW_7
+                    gcbarcode.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW7
                     ' The A at each end is the NW-7 start and stop character.
                     gcbarcode.Value = "A" & dr.Item("toiawase").ToString & "A"
                     gcbarcode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
@@ -686,7 +686,7 @@ Public Class Cpt_A4_laser_785
                 Dim kokQRstr As String = ""
                 Dim gc As New GrapeCity.Win.BarCode.GcBarCode()
                 gc.Type = GrapeCity.Win.BarCode.ValueType.BarType.QRCode
-                gc.QRCode.ErrorLevel = GrapeCity.Win.BarCode.Options.QRCode.EnumErrorLevel.LevelL
+                gc.QRCode.ErrorLevel = GrapeCity.Win.BarCode.Options.QRCode.EnumErrorLevel.L
                 gc.QRCode.Model = GrapeCity.Win.BarCode.Options.QRCode.EnumModel.Model2
                 gc.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 gc.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(35, 35)
@@ -739,7 +739,7 @@ Public Class Cpt_A4_laser_785
                 End If
                 Dim gc1 As New GrapeCity.Win.BarCode.GcBarCode()
                 gc1.Type = GrapeCity.Win.BarCode.ValueType.BarType.QRCode
-                gc1.QRCode.ErrorLevel = GrapeCity.Win.BarCode.Options.QRCode.EnumErrorLevel.LevelL
+                gc1.QRCode.ErrorLevel = GrapeCity.Win.BarCode.Options.QRCode.EnumErrorLevel.L
                 gc1.QRCode.Version = 4
                 gc1.QRCode.Model = GrapeCity.Win.BarCode.Options.QRCode.EnumModel.Model2
                 gc1.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter

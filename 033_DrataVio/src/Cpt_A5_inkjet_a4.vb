@@ -409,7 +409,7 @@ Public Class Cpt_A5_inkjet_a4
                         ' Every CODE128 image on the label wraps toiawase in "a" on both sides, so
                         ' all copies carry the same value.
                         a128code.Value = "a" & dr("toiawase").ToString & "a"
-                        a128code.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+                        a128code.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                         a128code.CheckDigit = False
                         a128code.MessageFont = New Font("Courier New", 7)
                         Dim pict As Image = a128code.CreateMetafile()
@@ -493,7 +493,7 @@ Public Class Cpt_A5_inkjet_a4
 
                 barcode.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW7
 
-                barcode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+                barcode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
 
                 barcode.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(44, 12.3)
 
@@ -1005,7 +1005,7 @@ Public Class Cpt_A5_inkjet_a4
                 Dim border2 As GrapeCity.Win.BarCode.GcBarCode = New GrapeCity.Win.BarCode.GcBarCode()
                 border2.Type = GrapeCity.Win.BarCode.ValueType.BarType.CODE128
                 border2.Value = "a" & dr("toiawase").ToString & "a"
-                border2.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+                border2.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 border2.CheckDigit = False
                 border2.MessageFont = New Font("Courier New", 7)
                 Dim pict4 As Image = border2.CreateMetafile()
@@ -1391,7 +1391,7 @@ Public Class Cpt_A5_inkjet_a4
                 border1 = New GrapeCity.Win.BarCode.GcBarCode()
                 border1.Type = GrapeCity.Win.BarCode.ValueType.BarType.CODE128
                 border1.Value = "a" & dr("toiawase").ToString & "a"
-                border1.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+                border1.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 border1.CheckDigit = False
                 border1.MessageFont = New Font("Courier New", 7)
                 Dim pict3 As Image = border1.CreateMetafile()

@@ -430,8 +430,8 @@ Public Class Cpt_A5_inkjet_collect
                 drawdata.wakufill(Ax + 5.0, Ay, 3.9, 0.95)
 
                 Dim gc3 As New GrapeCity.Win.BarCode.GcBarCode()
-                gc3.Type = GrapeCity.Win.BarCode.ValueType.BarType.Code39_2
-                gc3.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+                gc3.Type = GrapeCity.Win.BarCode.ValueType.BarType.Code39
+                gc3.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 gc3.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(44, 12.3)
                 gc3.CheckDigit = True
                 gc3.Message = False
@@ -653,7 +653,7 @@ Public Class Cpt_A5_inkjet_collect
                 ' This barcode wraps the number in "a"; the one drawn further right wraps the same
                 ' number in "b".
                 gc.Value = "a" & ds_row.Item("toiawase").ToString & "a"
-                gc.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+                gc.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 gc.CheckDigit = False
                 gc.MessageFont = New Font("Courier New", 7)
 
@@ -923,7 +923,7 @@ Public Class Cpt_A5_inkjet_collect
                 Dim gc As New GrapeCity.Win.BarCode.GcBarCode()
                 gc.Type = GrapeCity.Win.BarCode.ValueType.BarType.Code128_C
                 gc.Value = "b" & ds_row.Item("toiawase").ToString & "b"
-                gc.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+                gc.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 gc.CheckDigit = False
                 gc.MessageFont = New Font("Courier New", 7)
                 ' MessageVal is set to the bare number only on this barcode.

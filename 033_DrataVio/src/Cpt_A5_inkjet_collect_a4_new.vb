@@ -402,7 +402,7 @@ Public Class Cpt_A5_inkjet_collect_a4_new
                 list.wakufill(x + 5.0, y, 3.9, 0.95)
                 Dim bar As New GcBarCode
                 bar.Type = CType(5, ValueType.BarType)
-                bar.Unit = ValueType.Unit.mm
+                bar.Unit = ValueType.Unit.Millimeter
                 bar.BarSize = New ValueType.BarSize(44.0, 12.3)
                 bar.CheckDigit = True
                 bar.Message = False
@@ -662,7 +662,7 @@ Public Class Cpt_A5_inkjet_collect_a4_new
 
                 bar.Type = ValueType.BarType.NW7
                 bar.Value = "a" & r.Item("toiawase").ToString() & "a"
-                bar.Unit = ValueType.Unit.mm
+                bar.Unit = ValueType.Unit.Millimeter
                 bar.CheckDigit = False
                 Dim msgFont As New Font("Courier New", 7.0F)
                 bar.MessageFont = msgFont
@@ -951,7 +951,7 @@ Public Class Cpt_A5_inkjet_collect_a4_new
 
                 bar.Type = ValueType.BarType.NW7
                 bar.Value = "b" & r.Item("toiawase").ToString() & "b"
-                bar.Unit = ValueType.Unit.mm
+                bar.Unit = ValueType.Unit.Millimeter
                 bar.CheckDigit = False
                 Dim msgFont As New Font("Courier New", 7.0F)
                 bar.MessageFont = msgFont

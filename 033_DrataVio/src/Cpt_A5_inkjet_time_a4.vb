@@ -410,8 +410,8 @@ Public Class Cpt_A5_inkjet_time_a4
                     lc_listdraw.wakufill(curx_base_work + 5.0, cury_base_work, 3.9, 0.95)
 
                     Dim bc As New GrapeCity.Win.BarCode.GcBarCode
-                    bc.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW7Barcode
-                    bc.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+                    bc.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW7
+                    bc.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                     bc.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(44, 12.3)
                     bc.CheckDigit = True
                     bc.Message = False 'Character
@@ -718,7 +718,7 @@ Public Class Cpt_A5_inkjet_time_a4
                     ' The barcode value is the raw column wrapped in "a" at both ends. It does not
                     ' pass through BlankCheckValue, unlike the printed text above.
                     bc.Value = "a" & It.Item("toiawase").ToString & "a"
-                    bc.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+                    bc.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                     bc.CheckDigit = False
                     bc.MessageFont = New Font("Courier New", 7)
 
@@ -1138,7 +1138,7 @@ Public Class Cpt_A5_inkjet_time_a4
                     Dim bc As New GrapeCity.Win.BarCode.GcBarCode
                     bc.Type = GrapeCity.Win.BarCode.ValueType.BarType.NEWv4Barcode
                     bc.Value = "a" & It.Item("toiawase").ToString & "a"
-                    bc.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+                    bc.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                     bc.CheckDigit = False
                     bc.MessageFont = New Font("Courier New", 7)
                     Dim img As Image = bc.CreateMetafile

@@ -457,7 +457,7 @@ Public Class Cpt_A5_inkjet_tyaku_a4
                     '仕分けコード
                     barObj = New GrapeCity.Win.BarCode.GcBarCode
                     barObj.Type = BarCode.ValueType.BarType.Code128
-                    barObj.Unit = BarCode.ValueType.Unit.Mm
+                    barObj.Unit = BarCode.ValueType.Unit.Millimeter
                     barObj.BarSize = New BarCode.ValueType.BarSize(22 * 2, 12.3)
                     barObj.CheckDigit = True
                     ' No text is printed under the bars. The readable form is drawn separately
@@ -763,11 +763,11 @@ Public Class Cpt_A5_inkjet_tyaku_a4
                     c_ld.stringLT(wtoiawase.Substring(0, 4) + "-" + wtoiawase.Substring(4, 4) + "-" + wtoiawase.Substring(8, 4), wstartx + 7.55 + 9, wstarty + 1.95 + 7.9, 11, 2.3, 0.5)
 
                     Dim bc As New BarCode.GcBarCode
-                    bc.Type = BarCode.ValueType.BarType.CodeNW7
+                    bc.Type = BarCode.ValueType.BarType.NW7
                     ' NW-7 (Codabar) needs start and stop characters. "a" is used for both, and no
                     ' check digit is added.
                     bc.Value = "a" & r("toiawase").ToString() & "a"
-                    bc.Unit = BarCode.ValueType.Unit.Mm
+                    bc.Unit = BarCode.ValueType.Unit.Millimeter
                     bc.CheckDigit = False
                     bc.MessageFont = New System.Drawing.Font("Courier New", 7)
                     Dim img As Image = bc.CreateMetafile()
@@ -1072,9 +1072,9 @@ Public Class Cpt_A5_inkjet_tyaku_a4
                     c_ld.stringLC(wtoiawase.Substring(0, 4) + "-" + wtoiawase.Substring(4, 4) + "-" + wtoiawase.Substring(8, 4), wstartx + 17.7, wstarty + 0.1, 11, 3, 0.5)
 
                     Dim bc As New BarCode.GcBarCode
-                    bc.Type = BarCode.ValueType.BarType.CodeNW7
+                    bc.Type = BarCode.ValueType.BarType.NW7
                     bc.Value = "a" & r("toiawase").ToString() & "a"
-                    bc.Unit = BarCode.ValueType.Unit.Mm
+                    bc.Unit = BarCode.ValueType.Unit.Millimeter
                     bc.CheckDigit = False
                     bc.MessageFont = New System.Drawing.Font("Courier New", 7)
                     Dim img As Image = bc.CreateMetafile()

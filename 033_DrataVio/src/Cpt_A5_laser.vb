@@ -248,7 +248,7 @@ Public Class Cpt_A5_laser
                         cls_d.stringLT("メモ:", w_hosei + 11.5, h_hosei + 10.05, 11, 2.3, 0.4)
                         cls_d.stringLT(BlankCheckValue(MDr("tekiyo"), TypeS.Str), w_hosei + 12.5, h_hosei + 10.05, 11, 7.5, 1)
                         Dim barcode As New GrapeCity.Win.BarCode.GcBarCode()
-                        barcode.Type = GrapeCity.Win.BarCode.ValueType.BarType.CodeVariantsNW7
+                        barcode.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW7
                         ' NW7 value wrapped in "a" start and stop characters. CheckDigit is off,
                         ' so the value is encoded as given.
                         barcode.Value = "a" & MDr("toiawase").ToString & "a"
@@ -737,7 +737,7 @@ Public Class Cpt_A5_laser
                 ' Each barcode is built fresh and rendered to a metafile at 53 x 17.3 mm, the same
                 ' size it is drawn at.
                 Dim barcode As New GrapeCity.Win.BarCode.GcBarCode()
-                barcode.Type = GrapeCity.Win.BarCode.ValueType.BarType.CodeVariantsNW7
+                barcode.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW7
                 barcode.Value = "a" & MDr("toiawase").ToString & "a"
                 barcode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 barcode.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(53.0F, 17.3F)
@@ -1118,7 +1118,7 @@ Public Class Cpt_A5_laser
             If teisei <> "" Then
                 cls_d.stringLC(teisei.Substring(0, 4) & "-" & teisei.Substring(4, 4) & "-" & teisei.Substring(8, 4), w_hosei + 17.6, h_hosei + 0.2, 10, 2.3, 0.5)
                 Dim barcode As New GrapeCity.Win.BarCode.GcBarCode()
-                barcode.Type = GrapeCity.Win.BarCode.ValueType.BarType.CodeVariantsNW7
+                barcode.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW7
                 barcode.Value = "a" & MDr("toiawase").ToString & "a"
                 barcode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 barcode.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(53.0F, 17.3F)

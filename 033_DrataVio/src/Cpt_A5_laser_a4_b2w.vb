@@ -454,7 +454,7 @@ Public Class Cpt_A5_laser_a4_b2w
                             Dim img As Image
                             barCode.Type = GrapeCity.Win.BarCode.ValueType.BarType.Code39
                             barCode.Value = "a" & dr.Item("toiawase").ToString & "a"
-                            barCode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Mm
+                            barCode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                             barCode.CheckDigit = False
                             Dim font As Font = New Font("Courier New", 7)
                             barCode.MessageFont = font
@@ -544,7 +544,7 @@ Public Class Cpt_A5_laser_a4_b2w
                     Dim barCode As New GrapeCity.Win.BarCode.GcBarCode()
                     Dim img As Image
                     barCode.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW7
-                    barCode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Mm
+                    barCode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                     barCode.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(44, 12.3F)
                     barCode.CheckDigit = True
                     barCode.Message = False
@@ -983,7 +983,7 @@ Public Class Cpt_A5_laser_a4_b2w
                     ' The Code39 value is the tracking number wrapped in "a" on both sides. The
                     ' human-readable text uses Courier New 7.
                     barCode.Value = "a" & dr.Item("toiawase").ToString & "a"
-                    barCode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Mm
+                    barCode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                     barCode.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(53, 17.3F)
                     barCode.CheckDigit = False
                     Dim font As Font = New Font("Courier New", 7)
@@ -1316,7 +1316,7 @@ Public Class Cpt_A5_laser_a4_b2w
                     Dim img As Image
                     barCode.Type = GrapeCity.Win.BarCode.ValueType.BarType.Code39
                     barCode.Value = "a" & dr.Item("toiawase").ToString & "a"
-                    barCode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Mm
+                    barCode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                     barCode.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(53, 17.3F)
                     barCode.CheckDigit = False
                     Dim font As Font = New Font("Courier New", 7)

@@ -351,7 +351,7 @@ Public Class Cpt_A5_laser_collect_a4_b2w
 
                     Dim barcode As New GcBarCode
                     barcode.Type = ValueType.BarType.Code39
-                    barcode.Unit = ValueType.Unit.mm
+                    barcode.Unit = ValueType.Unit.Millimeter
                     barcode.BarSize = New ValueType.BarSize(37, 12.3F)
                     barcode.CheckDigit = True
                     barcode.Message = False
@@ -598,7 +598,7 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                     ' The first copy of the Codabar barcode wraps the number in "a"; the second
                     ' copy wraps it in "b".
                     bcode1.Value = "a" & CStr(r("toiawase").ToString & "a")
-                    bcode1.Unit = ValueType.Unit.mm
+                    bcode1.Unit = ValueType.Unit.Millimeter
                     bcode1.CheckDigit = False
                     bcode1.MessageFont = New Font("Courier New", 7)
                     Dim bm1 As Image = bcode1.CreateMetafile()
@@ -911,7 +911,7 @@ Public Class Cpt_A5_laser_collect_a4_b2w
                     Dim bcode1 As New GcBarCode
                     bcode1.Type = ValueType.BarType.NW7
                     bcode1.Value = "b" & CStr(r("toiawase").ToString & "b")
-                    bcode1.Unit = ValueType.Unit.mm
+                    bcode1.Unit = ValueType.Unit.Millimeter
                     bcode1.CheckDigit = False
                     bcode1.MessageFont = New Font("Courier New", 7)
                     bcode1.MessageVal = r("toiawase").ToString

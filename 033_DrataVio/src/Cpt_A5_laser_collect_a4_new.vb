@@ -674,7 +674,7 @@ Public Class Cpt_A5_laser_collect_a4_new
                     'CODABAR設定
                     'バーコードの印字
                     Dim bc As New GrapeCity.Win.BarCode.GcBarCode
-                    bc.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW_7
+                    bc.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW7
                     ' NW_7 start and stop characters wrap the number: "a" here, and "b" on the
                     ' barcode drawn on the right-hand part.
                     bc.Value = "a" & dr("toiawase").ToString & "a"
@@ -938,7 +938,7 @@ Public Class Cpt_A5_laser_collect_a4_new
 
                     'バーコードの印字
                     Dim bc As New GrapeCity.Win.BarCode.GcBarCode
-                    bc.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW_7
+                    bc.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW7
                     ' Second barcode of the same number, with "b" as start and stop. MessageVal
                     ' prints the bare number beneath it.
                     bc.Value = "b" & dr("toiawase").ToString & "b"

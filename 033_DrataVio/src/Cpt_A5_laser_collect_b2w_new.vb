@@ -446,7 +446,7 @@ Public Class Cpt_A5_laser_collect_b2w_new
             If wakecd <> "" Then
                 Dim barcode As GrapeCity.Win.BarCode.GcBarCode = New GrapeCity.Win.BarCode.GcBarCode
                 barcode.Type = GrapeCity.Win.BarCode.ValueType.BarType.CODE39
-                barcode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+                barcode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 barcode.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(37, 12.3)
                 ' Check digit is on and Message is off, so no caption is printed under the bars.
                 ' The code is printed separately as xx-xx-xx.
@@ -712,7 +712,7 @@ Public Class Cpt_A5_laser_collect_b2w_new
                 ' right one wraps it in "b" and sets MessageVal to the bare number. The wrappers
                 ' are part of the encoded value, so changing them changes what a scanner reads.
                 barcode.Value = "a" & dr("toiawase").ToString & "a"
-                barcode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+                barcode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 barcode.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(53, 17.3)
                 barcode.CheckDigit = False
                 barcode.MessageFont = New Font("Courier New", 7)
@@ -1019,7 +1019,7 @@ Public Class Cpt_A5_laser_collect_b2w_new
                 Dim barcode As GrapeCity.Win.BarCode.GcBarCode = New GrapeCity.Win.BarCode.GcBarCode
                 barcode.Type = GrapeCity.Win.BarCode.ValueType.BarType.CODE128B
                 barcode.Value = "b" & dr("toiawase").ToString & "b"
-                barcode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+                barcode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 barcode.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(53, 17.3)
                 barcode.CheckDigit = False
                 barcode.MessageFont = New Font("Courier New", 7)

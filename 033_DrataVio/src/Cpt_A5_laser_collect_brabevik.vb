@@ -838,7 +838,7 @@ Public Class Cpt_A5_laser_collect_brabevik
                 objCL.stringLT(ls_toiawase.Substring(0, 4) & "-" & ls_toiawase.Substring(4, 4) & "-" & ls_toiawase.Substring(8, 4), wx + 8.5 + 6, wy + 1.3 + 7.9, 1 * 10, 2.3, 0.5)
 
                 Dim bc As New GrapeCity.Win.BarCode.GcBarCode()
-                bc.Type = GrapeCity.Win.BarCode.ValueType.BarType.CodaBar
+                bc.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW7
                 ' Codabar needs start and stop characters from A to D. This barcode uses a and the
                 ' right-half one uses b. The column value is read directly, not the blank-checked
                 ' ls_toiawase.
@@ -1197,7 +1197,7 @@ Public Class Cpt_A5_laser_collect_brabevik
 
 
                 Dim bc As New GrapeCity.Win.BarCode.GcBarCode()
-                bc.Type = GrapeCity.Win.BarCode.ValueType.BarType.CodaBar
+                bc.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW7
                 ' The b start and stop characters make this barcode differ from the a-framed one
                 ' on the left half; the 12-character rule above still applies.
                 bc.Value = "b" + dr("toiawase").ToString + "b"

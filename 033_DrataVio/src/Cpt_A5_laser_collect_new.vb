@@ -664,7 +664,7 @@ Public Class Cpt_A5_laser_collect_new
 
 
                 Dim barcode11 As New GcBarCode
-                barcode11.Type = ValueType.BarType.Codabar
+                barcode11.Type = ValueType.BarType.NW7
                 ' Codabar needs start and stop characters. This barcode uses "a" on both ends and
                 ' the second one uses "b", so the same number gives two distinct symbols.
                 barcode11.Value = "a" + tmp_row.Item("toiawase").ToString + "a"
@@ -1000,7 +1000,7 @@ Public Class Cpt_A5_laser_collect_new
                 list.stringLC(the_num.Substring(0, 4) + "-" + the_num.Substring(4, 4) + "-" + the_num.Substring(8, 4), x_left + 17.6, y_ue + 0.2, 10, 2.3, 0.5)
 
                 Dim barcode11 As New GcBarCode
-                barcode11.Type = ValueType.BarType.Codabar
+                barcode11.Type = ValueType.BarType.NW7
                 barcode11.Value = "b" + tmp_row.Item("toiawase").ToString + "b"
                 barcode11.Unit = ValueType.Unit.Millimeter
                 barcode11.BarSize = New ValueType.BarSize(53.0F, 17.3F)

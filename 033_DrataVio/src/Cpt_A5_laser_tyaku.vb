@@ -350,8 +350,8 @@ Public Class Cpt_A5_laser_tyaku
                 If codestr <> "" Then
                     'ｼｭﾊﾞｰﾝ
                     Dim Syubarnn As GcBarCode = New GcBarCode
-                    Syubarnn.Type = ValueType.BarType.NW
-                    Syubarnn.Unit = ValueType.Unit.Mm
+                    Syubarnn.Type = ValueType.BarType.NW7
+                    Syubarnn.Unit = ValueType.Unit.Millimeter
                     Syubarnn.BarSize = New ValueType.BarSize(44, 12.3)
                     Syubarnn.CheckDigit = True
                     Syubarnn.Message = False
@@ -618,7 +618,7 @@ Public Class Cpt_A5_laser_tyaku
                     ''特殊変換 20190911 ヤマト殿より修正依頼
                     st.Value = "a" & mrow.Item("toiawase").ToString & "a"
 
-                    st.Unit = ValueType.Unit.Mm
+                    st.Unit = ValueType.Unit.Millimeter
                     st.CheckDigit = False
                     Dim msgfont As Font = New Font("Courier New", 7)
                     st.MessageFont = msgfont
@@ -916,7 +916,7 @@ GN_ULabel_99999:
                     ''特殊変換 20190911 ヤマト殿より修正依頼
                     st.Value = "a" & mrow.Item("toiawase").ToString & "a"
 
-                    st.Unit = ValueType.Unit.Mm
+                    st.Unit = ValueType.Unit.Millimeter
                     st.CheckDigit = False
                     Dim msgfont As Font = New Font("Courier New", 7)
                     st.MessageFont = msgfont

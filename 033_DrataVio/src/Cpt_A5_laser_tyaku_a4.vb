@@ -392,7 +392,7 @@ Public Class Cpt_A5_laser_tyaku_a4
 
                 Dim oBarCode As New GrapeCity.Win.BarCode.GcBarCode '// GcBarCode オブジェクトを作成します。
                 oBarCode.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW7
-                oBarCode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm     'mm単位です
+                oBarCode.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter     'mm単位です
                 oBarCode.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(44, 12.3)
                 oBarCode.CheckDigit = True
                 oBarCode.Message = False        '数字の表示をする場合 true
@@ -671,7 +671,7 @@ Public Class Cpt_A5_laser_tyaku_a4
                 ' The Code39 value is the raw column wrapped in "a" on both sides. No check digit
                 ' is added.
                 oBarCode17.Value = "a" & dsrow("toiawase").ToString & "a"
-                oBarCode17.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm     'mm単位です
+                oBarCode17.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter     'mm単位です
                 oBarCode17.CheckDigit = False
                 Dim font17 As New Font("Courier New", 7)
                 oBarCode17.MessageFont = font17 'フォント・サイズの指定
@@ -959,7 +959,7 @@ Public Class Cpt_A5_laser_tyaku_a4
                 Dim oBarCode17 As New GrapeCity.Win.BarCode.GcBarCode '// GcBarCode オブジェクトを作成します。
                 oBarCode17.Type = GrapeCity.Win.BarCode.ValueType.BarType.Code39
                 oBarCode17.Value = "a" & dsrow("toiawase").ToString & "a"
-                oBarCode17.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm     'mm単位です
+                oBarCode17.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter     'mm単位です
                 oBarCode17.CheckDigit = False
                 Dim font17 As New Font("Courier New", 7)
                 oBarCode17.MessageFont = font17 'フォント・サイズの指定

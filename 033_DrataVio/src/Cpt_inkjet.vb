@@ -265,7 +265,7 @@ Public Class Cpt_inkjet
 
             If wsiwake <> "" Then
                 Dim gcb As New GrapeCity.Win.BarCode.GcBarCode
-                gcb.Type = GrapeCity.Win.BarCode.ValueType.BarType.Codebar
+                gcb.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW7
                 gcb.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 gcb.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(23.0F, 12.3F) 'バーコード幅、高さ寸法
                 gcb.CheckDigit = True

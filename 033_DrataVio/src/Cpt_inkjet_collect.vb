@@ -542,7 +542,7 @@ Public Class Cpt_inkjet_collect
                 Dim bcd As New GrapeCity.Win.BarCode.GcBarCode()
 
                 bcd.Type = GrapeCity.Win.BarCode.ValueType.BarType.Industrial2of5
-                bcd.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+                bcd.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 bcd.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(23, 12.3)
                 bcd.CheckDigit = True
                 bcd.Message = False
@@ -769,7 +769,7 @@ Public Class Cpt_inkjet_collect
                 ' The two slip barcodes encode the full toiawase with different NW7 start/stop
                 ' characters, 'a' here and 'b' in the lower section.
                 bcd.Value = "a" & row("toiawase").ToString & "a"
-                bcd.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+                bcd.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 bcd.CheckDigit = False
                 bcd.MessageFont = New Font("Courier New", 7)
 
@@ -1011,7 +1011,7 @@ Public Class Cpt_inkjet_collect
                 Dim bcd As New GrapeCity.Win.BarCode.GcBarCode()
                 bcd.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW7
                 bcd.Value = "b" & row("toiawase").ToString & "b"
-                bcd.Unit = GrapeCity.Win.BarCode.ValueType.Unit.mm
+                bcd.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 bcd.CheckDigit = False
                 bcd.MessageFont = New Font("Courier New", 7)
                 ' Only this barcode sets MessageVal to the plain toiawase.

@@ -396,7 +396,7 @@ Public Class Cpt_label_yupacket
             If toiawase <> "" Then
                 Dim baserc As New GcBarCode()
                 baserc.Type = ValueType.BarType.NW7
-                baserc.Unit = ValueType.Unit.mm
+                baserc.Unit = ValueType.Unit.Millimeter
                 baserc.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(45, 13)
                 baserc.CheckDigit = False
                 baserc.Message = True
