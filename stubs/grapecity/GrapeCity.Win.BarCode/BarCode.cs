@@ -13,12 +13,11 @@ namespace GrapeCity.Win.BarCode.ValueType
     {
         // The layouts also cast numbers: 5 Code128, 17 NW7, 18 the postal customer code, 20 QR.
         Code128 = 5, NW7 = 17, CustomerCodeC = 18, QRCode = 20,
-        NW = 30, NW_7, CodeNW7, CodeNW_7, CodeVariantsNW7, NW7Barcode, NWDivLev1, CodaBar, Codebar,
-        Code39, Code_39, Code39_2, Code93, Code128B, Code128_C, CODE_128C,
-        ITF, Industrial2of5, JAN8, JAN13, QR_Code, DataMatrix10, NEWv4Barcode
+        NWDivLev1 = 30, Code39, Code93, Code128B, Code128_C, CODE_128C,
+        ITF, Industrial2of5, JAN8, JAN13, DataMatrix10, NEWv4Barcode
     }
 
-    public enum Unit { Pixel, Millimeter, Mm, PM }
+    public enum Unit { Pixel, Millimeter, PM }
 
     public struct BarSize
     {
@@ -30,7 +29,7 @@ namespace GrapeCity.Win.BarCode.ValueType
 
 namespace GrapeCity.Win.BarCode.Options.QRCode
 {
-    public enum EnumErrorLevel { Default, L, LevelL, M, Medium, Q, H }
+    public enum EnumErrorLevel { Default, L, M, Q, H }
     public enum EnumModel { Model1, Model2, ExtendedMode }
 
     public class QRCodeOptions
@@ -67,14 +66,14 @@ namespace GrapeCity.Win.BarCode
         {
             switch (t)
             {
-                case BarType.Code39: case BarType.Code_39: case BarType.Code39_2: return BarcodeFormat.CODE_39;
+                case BarType.Code39: return BarcodeFormat.CODE_39;
                 case BarType.Code93: return BarcodeFormat.CODE_93;
                 case BarType.Code128: case BarType.Code128B: case BarType.Code128_C: case BarType.CODE_128C:
                 case BarType.CustomerCodeC: case BarType.NEWv4Barcode: return BarcodeFormat.CODE_128;
                 case BarType.ITF: case BarType.Industrial2of5: return BarcodeFormat.ITF;
                 case BarType.JAN8: return BarcodeFormat.EAN_8;
                 case BarType.JAN13: return BarcodeFormat.EAN_13;
-                case BarType.QRCode: case BarType.QR_Code: return BarcodeFormat.QR_CODE;
+                case BarType.QRCode: return BarcodeFormat.QR_CODE;
                 case BarType.DataMatrix10: return BarcodeFormat.DATA_MATRIX;
                 default: return BarcodeFormat.CODABAR;
             }
@@ -130,7 +129,7 @@ namespace GrapeCity.Win.BarCode
         {
             switch (l)
             {
-                case EnumErrorLevel.L: case EnumErrorLevel.LevelL: return ZXing.QrCode.Internal.ErrorCorrectionLevel.L;
+                case EnumErrorLevel.L: return ZXing.QrCode.Internal.ErrorCorrectionLevel.L;
                 case EnumErrorLevel.Q: return ZXing.QrCode.Internal.ErrorCorrectionLevel.Q;
                 case EnumErrorLevel.H: return ZXing.QrCode.Internal.ErrorCorrectionLevel.H;
                 default: return ZXing.QrCode.Internal.ErrorCorrectionLevel.M;
