@@ -649,7 +649,7 @@ Public Class Cpt_A5_inkjet_collect
                 drawdata.stringLT(toiawase_no.Substring(0, 4) & "-" & toiawase_no.Substring(4, 4) & "-" & toiawase_no.Substring(8, 4), Ax + 8.05, Ay + 1.35 + 7.9, 8, 2.3, 0.5)
                 drawdata.stringLT(toiawase_no.Substring(0, 4) & "-" & toiawase_no.Substring(4, 4) & "-" & toiawase_no.Substring(8, 4), Ax + 4.05 + 9, Ay + 1.35 + 7.9, 8, 2.3, 0.5)
                 Dim gc As New GrapeCity.Win.BarCode.GcBarCode()
-                gc.Type = GrapeCity.Win.BarCode.ValueType.BarType.Code128_C
+                gc.Type = GrapeCity.Win.BarCode.ValueType.BarType.Code128C
                 ' This barcode wraps the number in "a"; the one drawn further right wraps the same
                 ' number in "b".
                 gc.Value = "a" & ds_row.Item("toiawase").ToString & "a"
@@ -921,7 +921,7 @@ Public Class Cpt_A5_inkjet_collect
             If toiawase_no <> "" Then
                 drawdata.stringLC(toiawase_no.Substring(0, 4) & "-" & toiawase_no.Substring(4, 4) & "-" & toiawase_no.Substring(8, 4), Ax + 17.7, Ay + 0.15, 10, 2.3, 0.5)
                 Dim gc As New GrapeCity.Win.BarCode.GcBarCode()
-                gc.Type = GrapeCity.Win.BarCode.ValueType.BarType.Code128_C
+                gc.Type = GrapeCity.Win.BarCode.ValueType.BarType.Code128C
                 gc.Value = "b" & ds_row.Item("toiawase").ToString & "b"
                 gc.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 gc.CheckDigit = False

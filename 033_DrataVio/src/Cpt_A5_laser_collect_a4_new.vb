@@ -430,7 +430,7 @@ Public Class Cpt_A5_laser_collect_a4_new
                     Dim bc As New GrapeCity.Win.BarCode.GcBarCode
                     ' CODE_128C encodes digit pairs, so the value must have an even number of
                     ' digits. "0" + six digits + "0" gives eight.
-                    bc.Type = GrapeCity.Win.BarCode.ValueType.BarType.CODE_128C
+                    bc.Type = GrapeCity.Win.BarCode.ValueType.BarType.Code128C
                     bc.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                     bc.BarSize = New GrapeCity.Win.BarCode.ValueType.BarSize(37, 12.3F)
                     bc.CheckDigit = True

@@ -13,7 +13,7 @@ namespace GrapeCity.Win.BarCode.ValueType
     {
         // The layouts also cast numbers: 5 Code128, 17 NW7, 18 the postal customer code, 20 QR.
         Code128 = 5, NW7 = 17, CustomerCodeC = 18, QRCode = 20,
-        NWDivLev1 = 30, Code39, Code93, Code128B, Code128_C, CODE_128C,
+        NWDivLev1 = 30, Code39, Code93, Code128B, Code128C,
         ITF, Industrial2of5, JAN8, JAN13, DataMatrix10, NEWv4Barcode
     }
 
@@ -68,7 +68,7 @@ namespace GrapeCity.Win.BarCode
             {
                 case BarType.Code39: return BarcodeFormat.CODE_39;
                 case BarType.Code93: return BarcodeFormat.CODE_93;
-                case BarType.Code128: case BarType.Code128B: case BarType.Code128_C: case BarType.CODE_128C:
+                case BarType.Code128: case BarType.Code128B: case BarType.Code128C:
                 case BarType.CustomerCodeC: case BarType.NEWv4Barcode: return BarcodeFormat.CODE_128;
                 case BarType.ITF: case BarType.Industrial2of5: return BarcodeFormat.ITF;
                 case BarType.JAN8: return BarcodeFormat.EAN_8;
