@@ -380,7 +380,7 @@ Public Class Cpt_A5_inkjet_tyaku
                 ' The yellow fill sits behind the sorting-number text drawn below it.
                 layout.wakufill((CDec(jx) + 5), jy, 3.9, 0.95)
                 Dim barcode As New GcBarCode
-                barcode.Type = BarType.NWDivLev1
+                barcode.Type = BarType.NW7
                 barcode.Unit = Unit.Millimeter
                 barcode.BarSize = New BarSize(CSng(44), CSng(12.3))
                 barcode.CheckDigit = True

@@ -190,7 +190,7 @@ Public Class Cpt_label_print
 
                 Dim bc As New GrapeCity.Win.BarCode.GcBarCode
                 bc.Type = GrapeCity.Win.BarCode.ValueType.BarType.NW7
-                bc.Unit = GrapeCity.Win.BarCode.ValueType.Unit.PM
+                bc.Unit = GrapeCity.Win.BarCode.ValueType.Unit.Millimeter
                 bc.CheckDigit = False    'チェックディジットの使用/不使用を設定します。
                 ' Start and stop character A, the code padded to 10 with '+', the price
                 ' zero-padded to 5: code "123" at 980 gives "A123+++++++00980A". Padding never

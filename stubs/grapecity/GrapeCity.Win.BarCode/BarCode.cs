@@ -13,11 +13,11 @@ namespace GrapeCity.Win.BarCode.ValueType
     {
         // The layouts also cast numbers: 5 Code128, 17 NW7, 18 the postal customer code, 20 QR.
         Code128 = 5, NW7 = 17, CustomerCodeC = 18, QRCode = 20,
-        NWDivLev1 = 30, Code39, Code93, Code128B, Code128C,
+        Code39 = 30, Code93, Code128B, Code128C,
         ITF, Industrial2of5, JAN8, JAN13, DataMatrix10, NEWv4Barcode
     }
 
-    public enum Unit { Pixel, Millimeter, PM }
+    public enum Unit { Pixel, Millimeter }
 
     public struct BarSize
     {
