@@ -17,6 +17,7 @@ namespace GrapeCity.Win.BarCode.ValueType
         ITF, Industrial2of5, JAN8, JAN13, DataMatrix10, NEWv4Barcode
     }
 
+    // The layouts also cast 1 for Millimeter.
     public enum Unit { Pixel, Millimeter }
 
     public struct BarSize
@@ -29,6 +30,7 @@ namespace GrapeCity.Win.BarCode.ValueType
 
 namespace GrapeCity.Win.BarCode.Options.QRCode
 {
+    // The layouts also cast 0 for the Default error level and 2 for ExtendedMode.
     public enum EnumErrorLevel { Default, L, M, Q, H }
     public enum EnumModel { Model1, Model2, ExtendedMode }
 
