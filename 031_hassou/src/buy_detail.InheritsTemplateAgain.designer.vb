@@ -1,4 +1,0 @@
-Partial Class buy_detail
-    Inherits GrapeCity.Win.MultiRow.Template
-
-End Class
