@@ -409,7 +409,7 @@ Partial Class Frm_Margin
         '
         'txt_no
         '
-        Me.txt_no.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Numeric
+        Me.txt_no.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_no.Format = "###0"
         Me.txt_no.GetNonFormatText = "1"
         Me.txt_no.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -600,7 +600,7 @@ Partial Class Frm_Margin
         '
         'txt_top
         '
-        Me.txt_top.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Numeric
+        Me.txt_top.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_top.Format = "###0"
         Me.txt_top.GetNonFormatText = ""
         Me.txt_top.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -623,7 +623,7 @@ Partial Class Frm_Margin
         '
         'txt_left
         '
-        Me.txt_left.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Numeric
+        Me.txt_left.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_left.Format = "###0"
         Me.txt_left.GetNonFormatText = ""
         Me.txt_left.ImeMode = System.Windows.Forms.ImeMode.Disable

@@ -116,7 +116,7 @@ Partial Class Frm_denno_reset
         '
         'txt_no
         '
-        Me.txt_no.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Numeric
+        Me.txt_no.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_no.Format = "0"
         Me.txt_no.GetNonFormatText = "1"
         Me.txt_no.ImeMode = System.Windows.Forms.ImeMode.Disable

@@ -320,8 +320,8 @@ Public Class frm_kenbetu_syukei
         Try
             ' If either date fails to parse, the refresh stops and the grid and chart keep their
             ' previous contents.
-            sdt = CDate(cmn.RestoreFormatText(txt_sdt.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.日付いずれも入力可, 10))
-            edt = CDate(cmn.RestoreFormatText(txt_edt.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.日付いずれも入力可, 10))
+            sdt = CDate(cmn.RestoreFormatText(txt_sdt.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
+            edt = CDate(cmn.RestoreFormatText(txt_edt.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
 
         Catch ex As Exception
             Return

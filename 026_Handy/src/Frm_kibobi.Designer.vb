@@ -161,7 +161,7 @@ Partial Class Frm_kibobi
         '
         'txt_kibo_jikan
         '
-        Me.txt_kibo_jikan.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.数値のみ
+        Me.txt_kibo_jikan.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_kibo_jikan.Font = New System.Drawing.Font("ＭＳ ゴシック", 36.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_kibo_jikan.GetNonFormatText = ""
         Me.txt_kibo_jikan.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -185,7 +185,7 @@ Partial Class Frm_kibobi
         '
         'txt_kibobi
         '
-        Me.txt_kibobi.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.日付のみ
+        Me.txt_kibobi.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_kibobi.Font = New System.Drawing.Font("ＭＳ ゴシック", 36.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_kibobi.Format = "yyyy/MM/dd"
         Me.txt_kibobi.GetNonFormatText = ""

@@ -246,7 +246,7 @@ Partial Class Frm_MailSyokai
         '
         'txt_no1
         '
-        Me.txt_no1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.半角数字
+        Me.txt_no1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_no1.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_no1.Format = "000000"
         Me.txt_no1.GetNonFormatText = ""
@@ -261,7 +261,7 @@ Partial Class Frm_MailSyokai
         '
         'txt_no2
         '
-        Me.txt_no2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.半角数字
+        Me.txt_no2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_no2.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_no2.Format = "000000"
         Me.txt_no2.GetNonFormatText = ""
@@ -297,7 +297,7 @@ Partial Class Frm_MailSyokai
         '
         'dtp_hidukee
         '
-        Me.dtp_hidukee.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.日付数字
+        Me.dtp_hidukee.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_hidukee.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_hidukee.Format = "yyyy/MM/dd"
         Me.dtp_hidukee.GetNonFormatText = ""
@@ -334,7 +334,7 @@ Partial Class Frm_MailSyokai
         '
         'dtp_hidukes
         '
-        Me.dtp_hidukes.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.日付数字
+        Me.dtp_hidukes.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_hidukes.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_hidukes.Format = "yyyy/MM/dd"
         Me.dtp_hidukes.GetNonFormatText = ""
@@ -552,7 +552,7 @@ Partial Class Frm_MailSyokai
         '
         'dtp_e
         '
-        Me.dtp_e.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.日付数字
+        Me.dtp_e.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_e.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_e.Format = "yyyy/MM/dd"
         Me.dtp_e.GetNonFormatText = ""
@@ -567,7 +567,7 @@ Partial Class Frm_MailSyokai
         '
         'dtp_s
         '
-        Me.dtp_s.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.日付数字
+        Me.dtp_s.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_s.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_s.Format = "yyyy/MM/dd"
         Me.dtp_s.GetNonFormatText = ""
@@ -582,7 +582,7 @@ Partial Class Frm_MailSyokai
         '
         'mtb_me
         '
-        Me.mtb_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.半角数字
+        Me.mtb_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_me.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_me.Format = "00"
         Me.mtb_me.GetNonFormatText = ""
@@ -597,7 +597,7 @@ Partial Class Frm_MailSyokai
         '
         'mtb_ms
         '
-        Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.半角数字
+        Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_ms.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_ms.Format = "00"
         Me.mtb_ms.GetNonFormatText = ""
@@ -612,7 +612,7 @@ Partial Class Frm_MailSyokai
         '
         'mtb_y
         '
-        Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.半角数字
+        Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_y.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_y.Format = "####"
         Me.mtb_y.GetNonFormatText = ""

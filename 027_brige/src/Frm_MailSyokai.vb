@@ -149,7 +149,7 @@ Public Class Frm_MailSyokai
             End Try
         Else
             Try
-                dte = Convert.ToDateTime(obj.RestoreFormatText(Me.dtp_s.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.日付数字, 10))
+                dte = Convert.ToDateTime(obj.RestoreFormatText(Me.dtp_s.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
             Catch ex As Exception
                 Windows.Forms.MessageBox.Show("日付の指定が間違っています。")
                 Me.dtp_s.Focus()
@@ -157,7 +157,7 @@ Public Class Frm_MailSyokai
             End Try
 
             Try
-                dts = Convert.ToDateTime(obj.RestoreFormatText(Me.dtp_e.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.日付数字, 10))
+                dts = Convert.ToDateTime(obj.RestoreFormatText(Me.dtp_e.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
             Catch ex As Exception
                 Windows.Forms.MessageBox.Show("日付の指定が間違っています。")
                 Me.dtp_e.Focus()
@@ -291,7 +291,7 @@ Public Class Frm_MailSyokai
                     Dim dfrom As DateTime
                     Dim dto As DateTime
                     Try
-                        dfrom = Convert.ToDateTime(obj.RestoreFormatText(Me.dtp_hidukes.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.日付数字, 10))
+                        dfrom = Convert.ToDateTime(obj.RestoreFormatText(Me.dtp_hidukes.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
                     Catch ex As Exception
                         Windows.Forms.MessageBox.Show("日付の指定が間違っています。")
                         Me.dtp_hidukes.Focus()
@@ -299,7 +299,7 @@ Public Class Frm_MailSyokai
                     End Try
 
                     Try
-                        dto = Convert.ToDateTime(obj.RestoreFormatText(Me.dtp_hidukee.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.日付数字, 10))
+                        dto = Convert.ToDateTime(obj.RestoreFormatText(Me.dtp_hidukee.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
                     Catch ex As Exception
                         Windows.Forms.MessageBox.Show("日付の指定が間違っています。")
                         Me.dtp_hidukee.Focus()
@@ -363,7 +363,7 @@ Public Class Frm_MailSyokai
                     Dim dfrom As DateTime
                     Dim dto As DateTime
                     Try
-                        dfrom = Convert.ToDateTime(obj.RestoreFormatText(Me.dtp_hidukes.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.日付数字, 10))
+                        dfrom = Convert.ToDateTime(obj.RestoreFormatText(Me.dtp_hidukes.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
                     Catch ex As Exception
                         Windows.Forms.MessageBox.Show("日付の指定が間違っています。")
                         Me.dtp_hidukes.Focus()
@@ -371,7 +371,7 @@ Public Class Frm_MailSyokai
                     End Try
 
                     Try
-                        dto = Convert.ToDateTime(obj.RestoreFormatText(Me.dtp_hidukee.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.日付数字, 10))
+                        dto = Convert.ToDateTime(obj.RestoreFormatText(Me.dtp_hidukee.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
                     Catch ex As Exception
                         Windows.Forms.MessageBox.Show("日付の指定が間違っています。")
                         Me.dtp_hidukee.Focus()

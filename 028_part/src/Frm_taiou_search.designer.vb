@@ -278,7 +278,7 @@ Partial Class Frm_taiou_search
         '
         'txt_no
         '
-        Me.txt_no.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UpperEisu
+        Me.txt_no.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.HalfRoma
         Me.txt_no.GetNonFormatText = ""
         Me.txt_no.ImeMode = System.Windows.Forms.ImeMode.Disable
         Me.txt_no.Location = New System.Drawing.Point(110, 99)
@@ -375,7 +375,7 @@ Partial Class Frm_taiou_search
         '
         'txt_dte
         '
-        Me.txt_dte.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Numeric
+        Me.txt_dte.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_dte.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_dte.Format = "yyyy/MM/dd"
         Me.txt_dte.GetNonFormatText = ""
@@ -413,7 +413,7 @@ Partial Class Frm_taiou_search
         '
         'txt_dts
         '
-        Me.txt_dts.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Numeric
+        Me.txt_dts.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_dts.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_dts.Format = "yyyy/MM/dd"
         Me.txt_dts.GetNonFormatText = ""

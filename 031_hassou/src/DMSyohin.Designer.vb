@@ -165,7 +165,7 @@ Partial Class DMSyohin
         '
         'txt_top
         '
-        Me.txt_top.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.AvailableBothFullAndHalf
+        Me.txt_top.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UValue
         Me.txt_top.Format = "#,##0.0"
         Me.txt_top.GetNonFormatText = ""
         Me.txt_top.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -180,7 +180,7 @@ Partial Class DMSyohin
         '
         'txt_left
         '
-        Me.txt_left.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.AvailableBothFullAndHalf
+        Me.txt_left.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UValue
         Me.txt_left.Format = "#,##0.0"
         Me.txt_left.GetNonFormatText = ""
         Me.txt_left.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -257,7 +257,7 @@ Partial Class DMSyohin
         '
         'txt_ymargin
         '
-        Me.txt_ymargin.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.AvailableBothFullAndHalf
+        Me.txt_ymargin.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UValue
         Me.txt_ymargin.Format = "#,##0.0"
         Me.txt_ymargin.GetNonFormatText = ""
         Me.txt_ymargin.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -290,7 +290,7 @@ Partial Class DMSyohin
         '
         'txt_ymargin2
         '
-        Me.txt_ymargin2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.AvailableBothFullAndHalf
+        Me.txt_ymargin2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UValue
         Me.txt_ymargin2.Format = "#,##0.0"
         Me.txt_ymargin2.GetNonFormatText = ""
         Me.txt_ymargin2.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -323,7 +323,7 @@ Partial Class DMSyohin
         '
         'txt_ymargin3
         '
-        Me.txt_ymargin3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.AvailableBothFullAndHalf
+        Me.txt_ymargin3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UValue
         Me.txt_ymargin3.Format = "#,##0.0"
         Me.txt_ymargin3.GetNonFormatText = ""
         Me.txt_ymargin3.ImeMode = System.Windows.Forms.ImeMode.Disable

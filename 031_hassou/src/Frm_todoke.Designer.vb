@@ -519,7 +519,7 @@ Partial Class Frm_todoke
         '
         'txt_suryo
         '
-        Me.txt_suryo.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.availableDefault
+        Me.txt_suryo.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txt_suryo.Format = "#,##0"
         Me.txt_suryo.GetNonFormatText = "1"
         Me.txt_suryo.ImeMode = System.Windows.Forms.ImeMode.Disable

@@ -230,7 +230,7 @@ Partial Class Frm_tuiseki
         '
         'txt_kibo_dt
         '
-        Me.txt_kibo_dt.AvailableType = CType((ExTextBoxs.ExTextBox.EnumAvailableType.COMBINE_Zenkaku_Hankaku Or ExTextBoxs.ExTextBox.EnumAvailableType.COMBINE_Number_Hypen), ExTextBoxs.ExTextBox.EnumAvailableType)
+        Me.txt_kibo_dt.AvailableType = CType((ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date), ExTextBoxs.ExTextBox.EnumAvailableType)
         Me.txt_kibo_dt.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_kibo_dt.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_kibo_dt.Format = "yyyy/MM/dd"
@@ -293,7 +293,7 @@ Partial Class Frm_tuiseki
         '
         'txt_hasou_dt
         '
-        Me.txt_hasou_dt.AvailableType = CType((ExTextBoxs.ExTextBox.EnumAvailableType.COMBINE_Zenkaku_Hankaku Or ExTextBoxs.ExTextBox.EnumAvailableType.COMBINE_Number_Hypen), ExTextBoxs.ExTextBox.EnumAvailableType)
+        Me.txt_hasou_dt.AvailableType = CType((ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date), ExTextBoxs.ExTextBox.EnumAvailableType)
         Me.txt_hasou_dt.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_hasou_dt.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_hasou_dt.Format = "yyyy/MM/dd"
@@ -377,7 +377,7 @@ Partial Class Frm_tuiseki
         '
         'txt_soryo
         '
-        Me.txt_soryo.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.COMBINE_Number
+        Me.txt_soryo.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txt_soryo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_soryo.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_soryo.Format = "#,##0"
@@ -431,7 +431,7 @@ Partial Class Frm_tuiseki
         '
         'txt_syoamount3
         '
-        Me.txt_syoamount3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.COMBINE_Number
+        Me.txt_syoamount3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txt_syoamount3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_syoamount3.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_syoamount3.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
@@ -450,7 +450,7 @@ Partial Class Frm_tuiseki
         '
         'txt_syotanka3
         '
-        Me.txt_syotanka3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.COMBINE_Number
+        Me.txt_syotanka3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txt_syotanka3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_syotanka3.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_syotanka3.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
@@ -469,7 +469,7 @@ Partial Class Frm_tuiseki
         '
         'txt_syosu3
         '
-        Me.txt_syosu3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.COMBINE_Number
+        Me.txt_syosu3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txt_syosu3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_syosu3.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_syosu3.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
@@ -503,7 +503,7 @@ Partial Class Frm_tuiseki
         '
         'txt_syoamount2
         '
-        Me.txt_syoamount2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.COMBINE_Number
+        Me.txt_syoamount2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txt_syoamount2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_syoamount2.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_syoamount2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
@@ -522,7 +522,7 @@ Partial Class Frm_tuiseki
         '
         'txt_syotanka2
         '
-        Me.txt_syotanka2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.COMBINE_Number
+        Me.txt_syotanka2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txt_syotanka2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_syotanka2.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_syotanka2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
@@ -541,7 +541,7 @@ Partial Class Frm_tuiseki
         '
         'txt_syosu2
         '
-        Me.txt_syosu2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.COMBINE_Number
+        Me.txt_syosu2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txt_syosu2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_syosu2.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_syosu2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
@@ -575,7 +575,7 @@ Partial Class Frm_tuiseki
         '
         'txt_syoamount1
         '
-        Me.txt_syoamount1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.COMBINE_Number
+        Me.txt_syoamount1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txt_syoamount1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_syoamount1.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_syoamount1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
@@ -594,7 +594,7 @@ Partial Class Frm_tuiseki
         '
         'txt_syotanka1
         '
-        Me.txt_syotanka1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.COMBINE_Number
+        Me.txt_syotanka1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txt_syotanka1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_syotanka1.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_syotanka1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
@@ -613,7 +613,7 @@ Partial Class Frm_tuiseki
         '
         'txt_syosu1
         '
-        Me.txt_syosu1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.COMBINE_Number
+        Me.txt_syosu1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txt_syosu1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_syosu1.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_syosu1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
@@ -712,7 +712,7 @@ Partial Class Frm_tuiseki
         '
         'txt_nyukin_dt
         '
-        Me.txt_nyukin_dt.AvailableType = CType((ExTextBoxs.ExTextBox.EnumAvailableType.COMBINE_Zenkaku_Hankaku Or ExTextBoxs.ExTextBox.EnumAvailableType.COMBINE_Number_Hypen), ExTextBoxs.ExTextBox.EnumAvailableType)
+        Me.txt_nyukin_dt.AvailableType = CType((ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date), ExTextBoxs.ExTextBox.EnumAvailableType)
         Me.txt_nyukin_dt.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_nyukin_dt.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_nyukin_dt.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
@@ -1049,7 +1049,7 @@ Partial Class Frm_tuiseki
         '
         'txt_den_toroku_dt
         '
-        Me.txt_den_toroku_dt.AvailableType = CType((ExTextBoxs.ExTextBox.EnumAvailableType.COMBINE_Zenkaku_Hankaku Or ExTextBoxs.ExTextBox.EnumAvailableType.COMBINE_Number_Hypen), ExTextBoxs.ExTextBox.EnumAvailableType)
+        Me.txt_den_toroku_dt.AvailableType = CType((ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date), ExTextBoxs.ExTextBox.EnumAvailableType)
         Me.txt_den_toroku_dt.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_den_toroku_dt.Format = "yyyy/MM/dd"
         Me.txt_den_toroku_dt.GetNonFormatText = ""

@@ -246,7 +246,7 @@ Partial Class Frm_tuiseki_itiran
         '
         'dtp_hidukee
         '
-        Me.dtp_hidukee.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.StringType
+        Me.dtp_hidukee.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_hidukee.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_hidukee.Format = "yyyy/MM/dd"
         Me.dtp_hidukee.GetNonFormatText = ""
@@ -261,7 +261,7 @@ Partial Class Frm_tuiseki_itiran
         '
         'dtp_hidukes
         '
-        Me.dtp_hidukes.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.StringType
+        Me.dtp_hidukes.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_hidukes.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_hidukes.Format = "yyyy/MM/dd"
         Me.dtp_hidukes.GetNonFormatText = ""
@@ -510,7 +510,7 @@ Partial Class Frm_tuiseki_itiran
         '
         'dtp_e
         '
-        Me.dtp_e.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.StringType
+        Me.dtp_e.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_e.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_e.Format = "yyyy/MM/dd"
         Me.dtp_e.GetNonFormatText = ""
@@ -525,7 +525,7 @@ Partial Class Frm_tuiseki_itiran
         '
         'dtp_s
         '
-        Me.dtp_s.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.StringType
+        Me.dtp_s.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_s.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_s.Format = "yyyy/MM/dd"
         Me.dtp_s.GetNonFormatText = ""
@@ -550,7 +550,7 @@ Partial Class Frm_tuiseki_itiran
         '
         'mtb_me
         '
-        Me.mtb_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.NumberType
+        Me.mtb_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_me.Enabled = False
         Me.mtb_me.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_me.Format = "00"
@@ -586,7 +586,7 @@ Partial Class Frm_tuiseki_itiran
         '
         'mtb_ms
         '
-        Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.NumberType
+        Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_ms.Enabled = False
         Me.mtb_ms.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_ms.Format = "00"
@@ -612,7 +612,7 @@ Partial Class Frm_tuiseki_itiran
         '
         'mtb_y
         '
-        Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.NumberType
+        Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_y.Enabled = False
         Me.mtb_y.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_y.Format = "0000"

@@ -97,7 +97,7 @@ Partial Class frm_SelectToiawase
         '
         'txt_ukeno
         '
-        Me.txt_ukeno.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.NumberOnly
+        Me.txt_ukeno.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_ukeno.Font = New System.Drawing.Font("ＭＳ ゴシック", 48.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_ukeno.Format = "000000"
         Me.txt_ukeno.GetNonFormatText = ""
@@ -327,7 +327,7 @@ Partial Class frm_SelectToiawase
         '
         'txt_toi
         '
-        Me.txt_toi.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.NumberOnly
+        Me.txt_toi.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_toi.Dock = System.Windows.Forms.DockStyle.Fill
         Me.txt_toi.Font = New System.Drawing.Font("ＭＳ ゴシック", 48.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_toi.Format = "00000000000000000000"

@@ -89,7 +89,7 @@ Partial Class frm_SelectUketuke
         '
         'txt_ukeno
         '
-        Me.txt_ukeno.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.HasKanji
+        Me.txt_ukeno.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_ukeno.Dock = System.Windows.Forms.DockStyle.Fill
         Me.txt_ukeno.Font = New System.Drawing.Font("ＭＳ ゴシック", 48.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_ukeno.Format = "000000"

@@ -96,14 +96,14 @@ Public Class frm_haso_jokyo
         Dim ldt_e As DateTime
         Dim lo_cmn As New ExTextBoxs.Cls_Cmn
         Try
-            ldt_s = Convert.ToDateTime(lo_cmn.RestoreFormatText(txt_dts.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Numeric Or ExTextBoxs.Cls_Cmn.EnumAvailableType.KanaSpace, 10))
+            ldt_s = Convert.ToDateTime(lo_cmn.RestoreFormatText(txt_dts.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.None Or ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
         Catch ex As Exception
             MessageBox.Show("日付の指定が正しくありません。")
             txt_dts.Select()
             Exit Sub
         End Try
         Try
-            ldt_e = Convert.ToDateTime(lo_cmn.RestoreFormatText(txt_dte.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Numeric Or ExTextBoxs.Cls_Cmn.EnumAvailableType.KanaSpace, 10))
+            ldt_e = Convert.ToDateTime(lo_cmn.RestoreFormatText(txt_dte.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.None Or ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
         Catch ex As Exception
             MessageBox.Show("日付の指定が正しくありません。")
             txt_dte.Select()
@@ -392,12 +392,12 @@ Public Class frm_haso_jokyo
         Dim lo_cmn As New ExTextBoxs.Cls_Cmn
         ' Unlike ue_query, an unreadable date here ends the drill-down without a message.
         Try
-            ldt_s = Convert.ToDateTime(lo_cmn.RestoreFormatText(txt_dts.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Numeric Or ExTextBoxs.Cls_Cmn.EnumAvailableType.KanaSpace, 10))
+            ldt_s = Convert.ToDateTime(lo_cmn.RestoreFormatText(txt_dts.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.None Or ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
         Catch ex As Exception
             Exit Sub
         End Try
         Try
-            ldt_e = Convert.ToDateTime(lo_cmn.RestoreFormatText(txt_dte.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Numeric Or ExTextBoxs.Cls_Cmn.EnumAvailableType.KanaSpace, 10))
+            ldt_e = Convert.ToDateTime(lo_cmn.RestoreFormatText(txt_dte.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.None Or ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
         Catch ex As Exception
             Exit Sub
         End Try

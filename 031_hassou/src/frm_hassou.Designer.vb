@@ -349,7 +349,7 @@ Partial Class frm_hassou
         '
         'txt_gyo
         '
-        Me.txt_gyo.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Hankaku_Number_Only
+        Me.txt_gyo.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_gyo.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_gyo.Format = "00"
         Me.txt_gyo.GetNonFormatText = ""
@@ -365,7 +365,7 @@ Partial Class frm_hassou
         '
         'txt_ukeno
         '
-        Me.txt_ukeno.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Hankaku_Number_Only
+        Me.txt_ukeno.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_ukeno.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_ukeno.Format = "000000"
         Me.txt_ukeno.GetNonFormatText = ""
@@ -418,7 +418,7 @@ Partial Class frm_hassou
         '
         'txt_no1
         '
-        Me.txt_no1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Hankaku_Number_Only
+        Me.txt_no1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_no1.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_no1.Format = "000000"
         Me.txt_no1.GetNonFormatText = ""
@@ -434,7 +434,7 @@ Partial Class frm_hassou
         '
         'txt_no2
         '
-        Me.txt_no2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Hankaku_Number_Only
+        Me.txt_no2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_no2.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_no2.Format = "000000"
         Me.txt_no2.GetNonFormatText = ""
@@ -471,7 +471,7 @@ Partial Class frm_hassou
         '
         'dtp_hidukee
         '
-        Me.dtp_hidukee.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Hankaku_Number_And_Slash
+        Me.dtp_hidukee.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_hidukee.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_hidukee.Format = "yyyy/MM/dd"
         Me.dtp_hidukee.GetNonFormatText = ""
@@ -509,7 +509,7 @@ Partial Class frm_hassou
         '
         'dtp_hidukes
         '
-        Me.dtp_hidukes.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Hankaku_Number_And_Slash
+        Me.dtp_hidukes.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_hidukes.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_hidukes.Format = "yyyy/MM/dd"
         Me.dtp_hidukes.GetNonFormatText = ""
@@ -729,7 +729,7 @@ Partial Class frm_hassou
         '
         'dtp_e
         '
-        Me.dtp_e.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Hankaku_Number_And_Slash
+        Me.dtp_e.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_e.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_e.Format = "yyyy/MM/dd"
         Me.dtp_e.GetNonFormatText = ""
@@ -745,7 +745,7 @@ Partial Class frm_hassou
         '
         'dtp_s
         '
-        Me.dtp_s.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Hankaku_Number_And_Slash
+        Me.dtp_s.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_s.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_s.Format = "yyyy/MM/dd"
         Me.dtp_s.GetNonFormatText = ""
@@ -761,7 +761,7 @@ Partial Class frm_hassou
         '
         'mtb_me
         '
-        Me.mtb_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Hankaku_Number_Only
+        Me.mtb_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_me.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_me.Format = "00"
         Me.mtb_me.GetNonFormatText = ""
@@ -777,7 +777,7 @@ Partial Class frm_hassou
         '
         'mtb_ms
         '
-        Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Hankaku_Number_Only
+        Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_ms.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_ms.Format = "00"
         Me.mtb_ms.GetNonFormatText = ""
@@ -793,7 +793,7 @@ Partial Class frm_hassou
         '
         'mtb_y
         '
-        Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Hankaku_Number_Only
+        Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_y.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_y.Format = "####"
         Me.mtb_y.GetNonFormatText = ""
@@ -1475,7 +1475,7 @@ Partial Class frm_hassou
         '
         'dtp_hassou
         '
-        Me.dtp_hassou.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Hankaku_Number_And_Slash
+        Me.dtp_hassou.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_hassou.Font = New System.Drawing.Font("ＭＳ ゴシック", 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_hassou.Format = "yyyy/MM/dd"
         Me.dtp_hassou.GetNonFormatText = "20091231"

@@ -586,7 +586,7 @@ Partial Class frm_koguti_print
         '
         'txt_no1
         '
-        Me.txt_no1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.AvailableNumericHalf
+        Me.txt_no1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_no1.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_no1.Format = "000000"
         Me.txt_no1.GetNonFormatText = ""
@@ -602,7 +602,7 @@ Partial Class frm_koguti_print
         '
         'txt_no2
         '
-        Me.txt_no2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.AvailableNumericHalf
+        Me.txt_no2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_no2.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_no2.Format = "000000"
         Me.txt_no2.GetNonFormatText = ""
@@ -639,15 +639,15 @@ Partial Class frm_koguti_print
         '
         'dtp_hidukee
         '
-        Me.dtp_hidukee.AvailableType = CType((((((((((ExTextBoxs.ExTextBox.EnumAvailableType.AvailableAll Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableContainsNegative) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailablFloatingNotAllowed) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableZenkaku) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableBinary) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableHankaku) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableNumeric) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableAlphabetic) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableKatakana) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableHiragana), ExTextBoxs.ExTextBox.EnumAvailableType)
+        Me.dtp_hidukee.AvailableType = CType((((((((((ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date), ExTextBoxs.ExTextBox.EnumAvailableType)
         Me.dtp_hidukee.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_hidukee.Format = "yyyy/MM/dd"
         Me.dtp_hidukee.GetNonFormatText = ""
@@ -685,15 +685,15 @@ Partial Class frm_koguti_print
         '
         'dtp_hidukes
         '
-        Me.dtp_hidukes.AvailableType = CType((((((((((ExTextBoxs.ExTextBox.EnumAvailableType.AvailableAll Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableContainsNegative) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailablFloatingNotAllowed) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableZenkaku) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableBinary) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableHankaku) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableNumeric) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableAlphabetic) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableKatakana) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableHiragana), ExTextBoxs.ExTextBox.EnumAvailableType)
+        Me.dtp_hidukes.AvailableType = CType((((((((((ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date), ExTextBoxs.ExTextBox.EnumAvailableType)
         Me.dtp_hidukes.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_hidukes.Format = "yyyy/MM/dd"
         Me.dtp_hidukes.GetNonFormatText = ""
@@ -913,15 +913,15 @@ Partial Class frm_koguti_print
         '
         'dtp_e
         '
-        Me.dtp_e.AvailableType = CType((((((((((ExTextBoxs.ExTextBox.EnumAvailableType.AvailableAll Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableContainsNegative) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailablFloatingNotAllowed) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableZenkaku) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableBinary) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableHankaku) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableNumeric) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableAlphabetic) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableKatakana) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableHiragana), ExTextBoxs.ExTextBox.EnumAvailableType)
+        Me.dtp_e.AvailableType = CType((((((((((ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date), ExTextBoxs.ExTextBox.EnumAvailableType)
         Me.dtp_e.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_e.Format = "yyyy/MM/dd"
         Me.dtp_e.GetNonFormatText = ""
@@ -937,15 +937,15 @@ Partial Class frm_koguti_print
         '
         'dtp_s
         '
-        Me.dtp_s.AvailableType = CType((((((((((ExTextBoxs.ExTextBox.EnumAvailableType.AvailableAll Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableContainsNegative) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailablFloatingNotAllowed) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableZenkaku) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableBinary) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableHankaku) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableNumeric) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableAlphabetic) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableKatakana) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.AvailableHiragana), ExTextBoxs.ExTextBox.EnumAvailableType)
+        Me.dtp_s.AvailableType = CType((((((((((ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
+            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date), ExTextBoxs.ExTextBox.EnumAvailableType)
         Me.dtp_s.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_s.Format = "yyyy/MM/dd"
         Me.dtp_s.GetNonFormatText = ""
@@ -961,7 +961,7 @@ Partial Class frm_koguti_print
         '
         'mtb_me
         '
-        Me.mtb_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.AvailableNumericHalf
+        Me.mtb_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_me.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_me.Format = "00"
         Me.mtb_me.GetNonFormatText = ""
@@ -977,7 +977,7 @@ Partial Class frm_koguti_print
         '
         'mtb_ms
         '
-        Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.AvailableNumericHalf
+        Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_ms.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_ms.Format = "00"
         Me.mtb_ms.GetNonFormatText = ""
@@ -993,7 +993,7 @@ Partial Class frm_koguti_print
         '
         'mtb_y
         '
-        Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.AvailableNumericHalf
+        Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_y.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_y.Format = "####"
         Me.mtb_y.GetNonFormatText = ""

@@ -130,14 +130,14 @@ Partial Public Class frm_toiawase_set
             Try
                 ' Either bound failing to convert stops the search with a message and puts focus
                 ' on that box.
-                dt_from = Convert.ToDateTime(cmnf.RestoreFormatText(dtp_s.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.DateType, 10))
+                dt_from = Convert.ToDateTime(cmnf.RestoreFormatText(dtp_s.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
             Catch ex As Exception
                 MessageBox.Show("日付の指定が間違っています。")
                 dtp_s.Focus()
                 Exit Sub
             End Try
             Try
-                dt_to = Convert.ToDateTime(cmnf.RestoreFormatText(dtp_e.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.DateType, 10))
+                dt_to = Convert.ToDateTime(cmnf.RestoreFormatText(dtp_e.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
             Catch ex As Exception
                 MessageBox.Show("日付の指定が間違っています。")
                 dtp_e.Focus()
@@ -260,14 +260,14 @@ Partial Public Class frm_toiawase_set
                     Try
                         ' Both dates are parsed before is_custkbn is checked, so a bad date shows
                         ' the message even when the filter would not apply.
-                        dttemp = Convert.ToDateTime(cmnf.RestoreFormatText(dtp_hidukes.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.DateType, 10))
+                        dttemp = Convert.ToDateTime(cmnf.RestoreFormatText(dtp_hidukes.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
                     Catch ex As Exception
                         MessageBox.Show("日付の指定が間違っています。")
                         dtp_hidukes.Focus()
                         Exit Sub
                     End Try
                     Try
-                        dt_work = Convert.ToDateTime(cmnf.RestoreFormatText(dtp_hidukee.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.DateType, 10))
+                        dt_work = Convert.ToDateTime(cmnf.RestoreFormatText(dtp_hidukee.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
                     Catch ex As Exception
                         MessageBox.Show("日付の指定が間違っています。")
                         dtp_hidukee.Focus()
@@ -328,14 +328,14 @@ Partial Public Class frm_toiawase_set
                     'お届け希望日
                 Case "10"
                     Try
-                        dttemp = Convert.ToDateTime(cmnf.RestoreFormatText(dtp_hidukes.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.DateType, 10))
+                        dttemp = Convert.ToDateTime(cmnf.RestoreFormatText(dtp_hidukes.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
                     Catch ex As Exception
                         MessageBox.Show("日付の指定が間違っています。")
                         dtp_hidukes.Focus()
                         Exit Sub
                     End Try
                     Try
-                        dt_work = Convert.ToDateTime(cmnf.RestoreFormatText(dtp_hidukee.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.DateType, 10))
+                        dt_work = Convert.ToDateTime(cmnf.RestoreFormatText(dtp_hidukee.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
                     Catch ex As Exception
                         MessageBox.Show("日付の指定が間違っています。")
                         dtp_hidukee.Focus()

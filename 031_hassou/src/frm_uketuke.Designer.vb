@@ -150,7 +150,7 @@ Partial Class frm_uketuke
         '
         'txt_uke_dt
         '
-        Me.txt_uke_dt.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.ハイフン許容
+        Me.txt_uke_dt.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_uke_dt.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_uke_dt.Format = "yyyy/MM/dd"
         Me.txt_uke_dt.GetNonFormatText = ""
@@ -166,7 +166,7 @@ Partial Class frm_uketuke
         '
         'txt_no
         '
-        Me.txt_no.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.半角英数のみ
+        Me.txt_no.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_no.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_no.Enabled = False
         Me.txt_no.Font = New System.Drawing.Font("ＭＳ ゴシック", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))

@@ -470,7 +470,7 @@ Partial Class Frm_todoke_combi
         '
         'txt_noe
         '
-        Me.txt_noe.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Integer
+        Me.txt_noe.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_noe.Format = "000000"
         Me.txt_noe.GetNonFormatText = ""
         Me.txt_noe.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -485,7 +485,7 @@ Partial Class Frm_todoke_combi
         '
         'txt_nos
         '
-        Me.txt_nos.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Integer
+        Me.txt_nos.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_nos.Format = "000000"
         Me.txt_nos.GetNonFormatText = ""
         Me.txt_nos.ImeMode = System.Windows.Forms.ImeMode.Disable

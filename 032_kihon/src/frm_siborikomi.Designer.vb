@@ -358,7 +358,7 @@ Partial Class Frm_siborikomi
         '
         'txt_kijun
         '
-        Me.txt_kijun.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.DateNumber
+        Me.txt_kijun.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_kijun.Format = "yyyy/MM/dd"
         Me.txt_kijun.GetNonFormatText = ""
         Me.txt_kijun.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -509,7 +509,7 @@ Partial Class Frm_siborikomi
         '
         'txt_dte
         '
-        Me.txt_dte.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.DateNumber
+        Me.txt_dte.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_dte.Format = "yyyy/MM/dd"
         Me.txt_dte.GetNonFormatText = ""
         Me.txt_dte.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -569,7 +569,7 @@ Partial Class Frm_siborikomi
         '
         'txt_dts
         '
-        Me.txt_dts.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.DateNumber
+        Me.txt_dts.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_dts.Format = "yyyy/MM/dd"
         Me.txt_dts.GetNonFormatText = ""
         Me.txt_dts.ImeMode = System.Windows.Forms.ImeMode.Disable

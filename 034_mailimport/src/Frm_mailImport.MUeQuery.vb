@@ -130,7 +130,7 @@ Partial Public Class Frm_mailImport
             End Try
         Else
             Try
-                idt_s = Convert.ToDateTime(cmn.RestoreFormatText(dtp_s.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.DateType, 10))
+                idt_s = Convert.ToDateTime(cmn.RestoreFormatText(dtp_s.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
             Catch ex As Exception
                 MessageBox.Show("日付の指定が間違っています。")
                 dtp_s.Focus()
@@ -138,7 +138,7 @@ Partial Public Class Frm_mailImport
             End Try
 
             Try
-                idt_e = Convert.ToDateTime(cmn.RestoreFormatText(dtp_e.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.DateType, 10))
+                idt_e = Convert.ToDateTime(cmn.RestoreFormatText(dtp_e.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
             Catch ex As Exception
                 MessageBox.Show("日付の指定が間違っています。")
                 dtp_e.Focus()
@@ -291,7 +291,7 @@ Partial Public Class Frm_mailImport
                     '配達希望日
                     Dim dt_hidukes, dt_hidukee As DateTime
                     Try
-                        dt_hidukes = Convert.ToDateTime(cmn.RestoreFormatText(dtp_hidukes.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.DateType, 10))
+                        dt_hidukes = Convert.ToDateTime(cmn.RestoreFormatText(dtp_hidukes.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
                     Catch ex As Exception
                         MessageBox.Show("日付の指定が間違っています。")
                         dtp_hidukes.Focus()
@@ -299,7 +299,7 @@ Partial Public Class Frm_mailImport
                     End Try
 
                     Try
-                        dt_hidukee = Convert.ToDateTime(cmn.RestoreFormatText(dtp_hidukee.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.DateType, 10))
+                        dt_hidukee = Convert.ToDateTime(cmn.RestoreFormatText(dtp_hidukee.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
                     Catch ex As Exception
                         MessageBox.Show("日付の指定が間違っています。")
                         dtp_hidukee.Focus()
@@ -357,7 +357,7 @@ Partial Public Class Frm_mailImport
                     '配達予定日
                     Dim dt_hidukes, dt_hidukee As DateTime
                     Try
-                        dt_hidukes = Convert.ToDateTime(cmn.RestoreFormatText(dtp_hidukes.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.DateType, 10))
+                        dt_hidukes = Convert.ToDateTime(cmn.RestoreFormatText(dtp_hidukes.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
                     Catch ex As Exception
                         MessageBox.Show("日付の指定が間違っています。")
                         dtp_hidukes.Focus()
@@ -365,7 +365,7 @@ Partial Public Class Frm_mailImport
                     End Try
 
                     Try
-                        dt_hidukee = Convert.ToDateTime(cmn.RestoreFormatText(dtp_hidukee.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.DateType, 10))
+                        dt_hidukee = Convert.ToDateTime(cmn.RestoreFormatText(dtp_hidukee.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
                     Catch ex As Exception
                         MessageBox.Show("日付の指定が間違っています。")
                         dtp_hidukee.Focus()

@@ -495,7 +495,7 @@ Partial Class Frm_mailImport
         '
         'txt_time
         '
-        Me.txt_time.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Hankaku
+        Me.txt_time.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_time.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_time.Format = "###0"
         Me.txt_time.GetNonFormatText = "20"
@@ -870,7 +870,7 @@ Partial Class Frm_mailImport
         '
         'txt_no1
         '
-        Me.txt_no1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Kobetu
+        Me.txt_no1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_no1.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_no1.Format = "000000"
         Me.txt_no1.GetNonFormatText = ""
@@ -886,7 +886,7 @@ Partial Class Frm_mailImport
         '
         'txt_no2
         '
-        Me.txt_no2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Kobetu
+        Me.txt_no2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_no2.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_no2.Format = "000000"
         Me.txt_no2.GetNonFormatText = ""
@@ -923,7 +923,7 @@ Partial Class Frm_mailImport
         '
         'dtp_hidukee
         '
-        Me.dtp_hidukee.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.HankakuSuji
+        Me.dtp_hidukee.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_hidukee.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_hidukee.Format = "yyyy/MM/dd"
         Me.dtp_hidukee.GetNonFormatText = ""
@@ -961,7 +961,7 @@ Partial Class Frm_mailImport
         '
         'dtp_hidukes
         '
-        Me.dtp_hidukes.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.HankakuSuji
+        Me.dtp_hidukes.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_hidukes.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_hidukes.Format = "yyyy/MM/dd"
         Me.dtp_hidukes.GetNonFormatText = ""
@@ -1181,7 +1181,7 @@ Partial Class Frm_mailImport
         '
         'dtp_e
         '
-        Me.dtp_e.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.HankakuSuji
+        Me.dtp_e.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_e.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_e.Format = "yyyy/MM/dd"
         Me.dtp_e.GetNonFormatText = ""
@@ -1197,7 +1197,7 @@ Partial Class Frm_mailImport
         '
         'dtp_s
         '
-        Me.dtp_s.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.HankakuSuji
+        Me.dtp_s.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_s.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_s.Format = "yyyy/MM/dd"
         Me.dtp_s.GetNonFormatText = ""
@@ -1213,7 +1213,7 @@ Partial Class Frm_mailImport
         '
         'mtb_me
         '
-        Me.mtb_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Kobetu
+        Me.mtb_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_me.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_me.Format = "00"
         Me.mtb_me.GetNonFormatText = ""
@@ -1229,7 +1229,7 @@ Partial Class Frm_mailImport
         '
         'mtb_ms
         '
-        Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Kobetu
+        Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_ms.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_ms.Format = "00"
         Me.mtb_ms.GetNonFormatText = ""
@@ -1245,7 +1245,7 @@ Partial Class Frm_mailImport
         '
         'mtb_y
         '
-        Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Kobetu
+        Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_y.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_y.Format = "####"
         Me.mtb_y.GetNonFormatText = ""
