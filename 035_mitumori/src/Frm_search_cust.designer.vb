@@ -483,7 +483,7 @@ Partial Class Frm_search_cust
         '
         'txt_noe
         '
-        Me.txt_noe.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Default
+        Me.txt_noe.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_noe.Format = "000000"
         Me.txt_noe.GetNonFormatText = ""
         Me.txt_noe.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -498,7 +498,7 @@ Partial Class Frm_search_cust
         '
         'txt_nos
         '
-        Me.txt_nos.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Default
+        Me.txt_nos.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_nos.Format = "000000"
         Me.txt_nos.GetNonFormatText = ""
         Me.txt_nos.ImeMode = System.Windows.Forms.ImeMode.Disable

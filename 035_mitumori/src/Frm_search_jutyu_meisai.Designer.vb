@@ -335,7 +335,7 @@ Partial Class Frm_search_jutyu_meisai
         '
         'txt_hinmoku
         '
-        Me.txt_hinmoku.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.All
+        Me.txt_hinmoku.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.None
         Me.txt_hinmoku.GetNonFormatText = ""
         Me.txt_hinmoku.ImeMode = System.Windows.Forms.ImeMode.Hiragana
         Me.txt_hinmoku.Location = New System.Drawing.Point(71, 55)

@@ -110,7 +110,7 @@ Partial Class Frm_siborikomi
         '
         'txt_hinmei
         '
-        Me.txt_hinmei.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Hiragana
+        Me.txt_hinmei.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.FullChar
         Me.txt_hinmei.GetNonFormatText = ""
         Me.txt_hinmei.ImeMode = System.Windows.Forms.ImeMode.Hiragana
         Me.txt_hinmei.Location = New System.Drawing.Point(69, 261)

@@ -98,7 +98,7 @@ Partial Class Frm_siborikomi_jutyu
         '
         'txt_hinmei
         '
-        Me.txt_hinmei.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.AllHiragana_Daku
+        Me.txt_hinmei.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.FullChar
         Me.txt_hinmei.GetNonFormatText = ""
         Me.txt_hinmei.ImeMode = System.Windows.Forms.ImeMode.Hiragana
         Me.txt_hinmei.Location = New System.Drawing.Point(69, 261)
@@ -190,7 +190,7 @@ Partial Class Frm_siborikomi_jutyu
         '
         'txt_dte
         '
-        Me.txt_dte.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.DateYYYYMMDD_slash
+        Me.txt_dte.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_dte.Format = "yyyy/MM/dd"
         Me.txt_dte.GetNonFormatText = ""
         Me.txt_dte.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -249,7 +249,7 @@ Partial Class Frm_siborikomi_jutyu
         '
         'txt_dts
         '
-        Me.txt_dts.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.DateYYYYMMDD_slash
+        Me.txt_dts.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_dts.Format = "yyyy/MM/dd"
         Me.txt_dts.GetNonFormatText = ""
         Me.txt_dts.ImeMode = System.Windows.Forms.ImeMode.Disable

@@ -194,7 +194,7 @@ Partial Class Frm_task_print
         '
         'txt_ms
         '
-        Me.txt_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.NumOnly
+        Me.txt_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_ms.Enabled = False
         Me.txt_ms.Format = "00"
         Me.txt_ms.GetNonFormatText = "01"
@@ -211,7 +211,7 @@ Partial Class Frm_task_print
         '
         'txt_me
         '
-        Me.txt_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.NumOnly
+        Me.txt_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_me.Enabled = False
         Me.txt_me.Format = "00"
         Me.txt_me.GetNonFormatText = "01"
@@ -241,7 +241,7 @@ Partial Class Frm_task_print
         '
         'txt_dte
         '
-        Me.txt_dte.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Decimal
+        Me.txt_dte.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_dte.Format = "yyyy/MM/dd"
         Me.txt_dte.GetNonFormatText = ""
         Me.txt_dte.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -256,7 +256,7 @@ Partial Class Frm_task_print
         '
         'txt_y
         '
-        Me.txt_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Decimal
+        Me.txt_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_y.Enabled = False
         Me.txt_y.Format = "yyyy"
         Me.txt_y.GetNonFormatText = "2009"
@@ -296,7 +296,7 @@ Partial Class Frm_task_print
         '
         'txt_dts
         '
-        Me.txt_dts.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Decimal
+        Me.txt_dts.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_dts.Format = "yyyy/MM/dd"
         Me.txt_dts.GetNonFormatText = ""
         Me.txt_dts.ImeMode = System.Windows.Forms.ImeMode.Disable

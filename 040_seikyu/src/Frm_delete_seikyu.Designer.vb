@@ -406,7 +406,7 @@ Partial Class Frm_delete_seikyu
         '
         'txt_no
         '
-        Me.txt_no.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.HanEisu
+        Me.txt_no.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_no.Format = "000000"
         Me.txt_no.GetNonFormatText = ""
         Me.txt_no.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -564,7 +564,7 @@ Partial Class Frm_delete_seikyu
         '
         'mtb_me
         '
-        Me.mtb_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.HanEisu
+        Me.mtb_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_me.Enabled = False
         Me.mtb_me.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_me.Format = "00"
@@ -600,7 +600,7 @@ Partial Class Frm_delete_seikyu
         '
         'mtb_ms
         '
-        Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.HanEisu
+        Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_ms.Enabled = False
         Me.mtb_ms.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_ms.Format = "00"
@@ -626,7 +626,7 @@ Partial Class Frm_delete_seikyu
         '
         'mtb_y
         '
-        Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.HanEisu
+        Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_y.Enabled = False
         Me.mtb_y.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_y.Format = "0000"

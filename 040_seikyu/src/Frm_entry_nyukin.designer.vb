@@ -549,7 +549,7 @@ Partial Class Frm_entry_nyukin
         '
         'txt_dte
         '
-        Me.txt_dte.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.HanslashYYYYMMDD
+        Me.txt_dte.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_dte.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_dte.Format = "yyyy/MM/dd"
         Me.txt_dte.GetNonFormatText = ""
@@ -588,7 +588,7 @@ Partial Class Frm_entry_nyukin
         '
         'txt_dts
         '
-        Me.txt_dts.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.HanslashYYYYMMDD
+        Me.txt_dts.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_dts.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_dts.Format = "yyyy/MM/dd"
         Me.txt_dts.GetNonFormatText = ""
@@ -1297,7 +1297,7 @@ Partial Class Frm_entry_nyukin
         '
         'dtp_nyukin
         '
-        Me.dtp_nyukin.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.HanslashYYYYMMDD
+        Me.dtp_nyukin.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_nyukin.Font = New System.Drawing.Font("ＭＳ ゴシック", 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_nyukin.Format = "yyyy/MM/dd"
         Me.dtp_nyukin.GetNonFormatText = "20091231"

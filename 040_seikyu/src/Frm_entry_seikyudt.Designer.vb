@@ -334,7 +334,7 @@ Partial Class Frm_entry_seikyudt
         '
         'txt_no
         '
-        Me.txt_no.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.NumberOnly
+        Me.txt_no.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_no.Format = "000000"
         Me.txt_no.GetNonFormatText = ""
         Me.txt_no.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -415,7 +415,7 @@ Partial Class Frm_entry_seikyudt
         '
         'txt_dte
         '
-        Me.txt_dte.AvailableType = Global.ExTextBoxs.ExTextBox.EnumAvailableType.DateTimeOnly
+        Me.txt_dte.AvailableType = Global.ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_dte.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_dte.Format = "yyyy/MM/dd"
         Me.txt_dte.GetNonFormatText = ""
@@ -453,7 +453,7 @@ Partial Class Frm_entry_seikyudt
         '
         'txt_dts
         '
-        Me.txt_dts.AvailableType = Global.ExTextBoxs.ExTextBox.EnumAvailableType.DateTimeOnly
+        Me.txt_dts.AvailableType = Global.ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_dts.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_dts.Format = "yyyy/MM/dd"
         Me.txt_dts.GetNonFormatText = ""
@@ -478,7 +478,7 @@ Partial Class Frm_entry_seikyudt
         '
         'mtb_me
         '
-        Me.mtb_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.NumberOnly
+        Me.mtb_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_me.Enabled = False
         Me.mtb_me.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_me.Format = "00"
@@ -513,7 +513,7 @@ Partial Class Frm_entry_seikyudt
         '
         'mtb_ms
         '
-        Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.NumberOnly
+        Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_ms.Enabled = False
         Me.mtb_ms.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_ms.Format = "00"
@@ -538,7 +538,7 @@ Partial Class Frm_entry_seikyudt
         '
         'mtb_y
         '
-        Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.NumberOnly
+        Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_y.Enabled = False
         Me.mtb_y.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_y.Format = "0000"

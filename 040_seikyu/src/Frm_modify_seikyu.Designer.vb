@@ -473,7 +473,7 @@ Partial Class Frm_modify_seikyu
         '
         'txt_nebiki
         '
-        Me.txt_nebiki.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Decimal
+        Me.txt_nebiki.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_nebiki.Format = "#,##0"
         Me.txt_nebiki.GetNonFormatText = ""
         Me.txt_nebiki.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -512,7 +512,7 @@ Partial Class Frm_modify_seikyu
         '
         'txt_seikyu_dt
         '
-        Me.txt_seikyu_dt.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.HanAlphaNum
+        Me.txt_seikyu_dt.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_seikyu_dt.Format = "yyyy/MM/dd"
         Me.txt_seikyu_dt.GetNonFormatText = ""
         Me.txt_seikyu_dt.ImeMode = System.Windows.Forms.ImeMode.Disable

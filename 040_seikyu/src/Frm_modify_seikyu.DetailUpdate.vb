@@ -206,7 +206,7 @@ Partial Public Class Frm_modify_seikyu
         ' is sent as yyyy/MM/dd.
         If txt_seikyu_dt.Text <> "" Then
             Try
-                wk_dt = CDate(wk_cmn.RestoreFormatText(txt_seikyu_dt.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.FORMAT_DATE, 10))
+                wk_dt = CDate(wk_cmn.RestoreFormatText(txt_seikyu_dt.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10))
             Catch ex As Exception
                 MessageBox.Show("請求日の入力に誤りがあります。" & vbCrLf & "確認して入力し直して下さい。")
                 txt_seikyu_dt.Select()

@@ -42,7 +42,7 @@ Partial Public Class Frm_modify_seikyu
             Dim check_dt As DateTime
             Try
                 check_dt = CType(RestoreFormatText.RestoreFormatText(txt_seikyu_dt.Text, "yyyy/MM/dd", _
-                                  ExTextBoxs.Cls_Cmn.EnumAvailableType.NumberAndHyphen_And_Slash, 10), DateTime)
+                                  ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10), DateTime)
 
             Catch ex As Exception
                 MessageBox.Show("請求日の入力に誤りがあります。" & vbCrLf & "確認して入力し直して下さい。")

@@ -476,7 +476,7 @@ Partial Class Frm_search_seikyu
         '
         'txt_dte
         '
-        Me.txt_dte.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Numeric_Date
+        Me.txt_dte.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_dte.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_dte.Format = "yyyy/MM/dd"
         Me.txt_dte.GetNonFormatText = ""
@@ -515,7 +515,7 @@ Partial Class Frm_search_seikyu
         '
         'txt_dts
         '
-        Me.txt_dts.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Numeric_Date
+        Me.txt_dts.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_dts.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_dts.Format = "yyyy/MM/dd"
         Me.txt_dts.GetNonFormatText = ""
@@ -541,7 +541,7 @@ Partial Class Frm_search_seikyu
         '
         'mtb_me
         '
-        Me.mtb_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Numeric
+        Me.mtb_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_me.Enabled = False
         Me.mtb_me.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_me.Format = "00"
@@ -577,7 +577,7 @@ Partial Class Frm_search_seikyu
         '
         'mtb_ms
         '
-        Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Numeric
+        Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_ms.Enabled = False
         Me.mtb_ms.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_ms.Format = "00"
@@ -603,7 +603,7 @@ Partial Class Frm_search_seikyu
         '
         'mtb_y
         '
-        Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Numeric
+        Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_y.Enabled = False
         Me.mtb_y.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_y.Format = "0000"

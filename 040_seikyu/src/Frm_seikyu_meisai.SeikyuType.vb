@@ -530,7 +530,7 @@ Partial Public Class Frm_seikyu_meisai
             If txt_seikyu_dt.Text = "" Then
             Else
                 Try
-                    idt_seikyu = cCmn.RestoreFormatText(txt_seikyu_dt.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.YYYYMMDD, 10)
+                    idt_seikyu = cCmn.RestoreFormatText(txt_seikyu_dt.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10)
 
                 Catch ex As Exception
                     MessageBox.Show("請求日の入力に誤りがあります。" & vbNewLine & "確認して入力し直して下さい。")
@@ -552,7 +552,7 @@ Partial Public Class Frm_seikyu_meisai
             Else
                 Dim dt As Date
                 Try
-                    dt = cCmn.RestoreFormatText(txt_seikyu_dt.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.YYYYMMDD, 10)
+                    dt = cCmn.RestoreFormatText(txt_seikyu_dt.Text, "yyyy/MM/dd", ExTextBoxs.Cls_Cmn.EnumAvailableType.Date, 10)
                 Catch ex As Exception
                     MessageBox.Show("請求日の入力に誤りがあります。" & vbNewLine & "確認して入力し直して下さい。")
                     Call txt_seikyu_dt.Select()

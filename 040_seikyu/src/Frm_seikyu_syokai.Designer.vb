@@ -649,7 +649,7 @@ Partial Class Frm_seikyu_syokai
         '
         'txt_dte
         '
-        Me.txt_dte.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.DateTime
+        Me.txt_dte.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_dte.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_dte.Format = "yyyy/MM/dd"
         Me.txt_dte.GetNonFormatText = ""
@@ -688,7 +688,7 @@ Partial Class Frm_seikyu_syokai
         '
         'txt_dts
         '
-        Me.txt_dts.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.DateTime
+        Me.txt_dts.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_dts.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_dts.Format = "yyyy/MM/dd"
         Me.txt_dts.GetNonFormatText = ""

@@ -292,7 +292,7 @@ Partial Class FrmCreateCondition
         'txt_period_cycle_su
         '
         Me.txt_period_cycle_su.AcceptsReturn = True
-        Me.txt_period_cycle_su.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.MUSURYO
+        Me.txt_period_cycle_su.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_period_cycle_su.GetNonFormatText = ""
         Me.txt_period_cycle_su.ImeMode = System.Windows.Forms.ImeMode.Disable
         Me.txt_period_cycle_su.Location = New System.Drawing.Point(179, 47)
@@ -336,7 +336,7 @@ Partial Class FrmCreateCondition
         '
         'txb_period_syohin_su_sum
         '
-        Me.txb_period_syohin_su_sum.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.SYOHINSU
+        Me.txb_period_syohin_su_sum.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txb_period_syohin_su_sum.Enabled = False
         Me.txb_period_syohin_su_sum.Format = "#,##0"
         Me.txb_period_syohin_su_sum.GetNonFormatText = ""
@@ -361,7 +361,7 @@ Partial Class FrmCreateCondition
         '
         'txb_period_syohin_su3
         '
-        Me.txb_period_syohin_su3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.SYOHINSU
+        Me.txb_period_syohin_su3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txb_period_syohin_su3.Format = "#,##0"
         Me.txb_period_syohin_su3.GetNonFormatText = ""
         Me.txb_period_syohin_su3.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -386,7 +386,7 @@ Partial Class FrmCreateCondition
         '
         'txb_period_syohin_su2
         '
-        Me.txb_period_syohin_su2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.SYOHINSU
+        Me.txb_period_syohin_su2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txb_period_syohin_su2.Format = "#,##0"
         Me.txb_period_syohin_su2.GetNonFormatText = ""
         Me.txb_period_syohin_su2.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -437,7 +437,7 @@ Partial Class FrmCreateCondition
         '
         'txb_period_syohin_su
         '
-        Me.txb_period_syohin_su.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.SYOHINSU
+        Me.txb_period_syohin_su.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txb_period_syohin_su.Format = "#,##0"
         Me.txb_period_syohin_su.GetNonFormatText = "1"
         Me.txb_period_syohin_su.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -579,7 +579,7 @@ Partial Class FrmCreateCondition
         '
         'txb_spot_syohin_su_sum
         '
-        Me.txb_spot_syohin_su_sum.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.SYOHINSU
+        Me.txb_spot_syohin_su_sum.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txb_spot_syohin_su_sum.Enabled = False
         Me.txb_spot_syohin_su_sum.Format = "#,##0"
         Me.txb_spot_syohin_su_sum.GetNonFormatText = ""
@@ -608,7 +608,7 @@ Partial Class FrmCreateCondition
         '
         'txb_spot_syohin_tanka1
         '
-        Me.txb_spot_syohin_tanka1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.SYOHINSU
+        Me.txb_spot_syohin_tanka1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txb_spot_syohin_tanka1.Format = "#,##0"
         Me.txb_spot_syohin_tanka1.GetNonFormatText = ""
         Me.txb_spot_syohin_tanka1.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -623,7 +623,7 @@ Partial Class FrmCreateCondition
         '
         'txb_spot_syohin_amount_sum
         '
-        Me.txb_spot_syohin_amount_sum.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.SYOHINSU
+        Me.txb_spot_syohin_amount_sum.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txb_spot_syohin_amount_sum.Enabled = False
         Me.txb_spot_syohin_amount_sum.Format = "#,##0"
         Me.txb_spot_syohin_amount_sum.GetNonFormatText = ""
@@ -640,7 +640,7 @@ Partial Class FrmCreateCondition
         '
         'txb_spot_syohin_amount3
         '
-        Me.txb_spot_syohin_amount3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.SYOHINSU
+        Me.txb_spot_syohin_amount3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txb_spot_syohin_amount3.Enabled = False
         Me.txb_spot_syohin_amount3.Format = "#,##0"
         Me.txb_spot_syohin_amount3.GetNonFormatText = ""
@@ -656,7 +656,7 @@ Partial Class FrmCreateCondition
         '
         'txb_spot_syohin_amount2
         '
-        Me.txb_spot_syohin_amount2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.SYOHINSU
+        Me.txb_spot_syohin_amount2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txb_spot_syohin_amount2.Enabled = False
         Me.txb_spot_syohin_amount2.Format = "#,##0"
         Me.txb_spot_syohin_amount2.GetNonFormatText = ""
@@ -672,7 +672,7 @@ Partial Class FrmCreateCondition
         '
         'txb_spot_syohin_su3
         '
-        Me.txb_spot_syohin_su3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.SYOHINSU
+        Me.txb_spot_syohin_su3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txb_spot_syohin_su3.Format = "#,##0"
         Me.txb_spot_syohin_su3.GetNonFormatText = ""
         Me.txb_spot_syohin_su3.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -687,7 +687,7 @@ Partial Class FrmCreateCondition
         '
         'txb_spot_syohin_su2
         '
-        Me.txb_spot_syohin_su2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.SYOHINSU
+        Me.txb_spot_syohin_su2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txb_spot_syohin_su2.Format = "#,##0"
         Me.txb_spot_syohin_su2.GetNonFormatText = ""
         Me.txb_spot_syohin_su2.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -702,7 +702,7 @@ Partial Class FrmCreateCondition
         '
         'txb_spot_syohin_tanka3
         '
-        Me.txb_spot_syohin_tanka3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.SYOHINSU
+        Me.txb_spot_syohin_tanka3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txb_spot_syohin_tanka3.Format = "#,##0"
         Me.txb_spot_syohin_tanka3.GetNonFormatText = ""
         Me.txb_spot_syohin_tanka3.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -717,7 +717,7 @@ Partial Class FrmCreateCondition
         '
         'txb_spot_syohin_tanka2
         '
-        Me.txb_spot_syohin_tanka2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.SYOHINSU
+        Me.txb_spot_syohin_tanka2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txb_spot_syohin_tanka2.Format = "#,##0"
         Me.txb_spot_syohin_tanka2.GetNonFormatText = ""
         Me.txb_spot_syohin_tanka2.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -791,7 +791,7 @@ Partial Class FrmCreateCondition
         '
         'txb_spot_syohin_amount1
         '
-        Me.txb_spot_syohin_amount1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.SYOHINSU
+        Me.txb_spot_syohin_amount1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txb_spot_syohin_amount1.Enabled = False
         Me.txb_spot_syohin_amount1.Format = "#,##0"
         Me.txb_spot_syohin_amount1.GetNonFormatText = ""
@@ -807,7 +807,7 @@ Partial Class FrmCreateCondition
         '
         'txb_spot_syohin_su1
         '
-        Me.txb_spot_syohin_su1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.SYOHINSU
+        Me.txb_spot_syohin_su1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.UInt
         Me.txb_spot_syohin_su1.Format = "#,##0"
         Me.txb_spot_syohin_su1.GetNonFormatText = "1"
         Me.txb_spot_syohin_su1.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -880,7 +880,7 @@ Partial Class FrmCreateCondition
         'txt_maisu
         '
         Me.txt_maisu.AcceptsReturn = True
-        Me.txt_maisu.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.MUSURYO
+        Me.txt_maisu.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_maisu.GetNonFormatText = "1"
         Me.txt_maisu.ImeMode = System.Windows.Forms.ImeMode.Disable
         Me.txt_maisu.Location = New System.Drawing.Point(451, 319)

@@ -272,7 +272,7 @@ Partial Class FrmHassouYotei
         '
         'txt_no1
         '
-        Me.txt_no1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.半角数字のみ
+        Me.txt_no1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_no1.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_no1.Format = "000000"
         Me.txt_no1.GetNonFormatText = ""
@@ -287,7 +287,7 @@ Partial Class FrmHassouYotei
         '
         'txt_no2
         '
-        Me.txt_no2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.半角数字のみ
+        Me.txt_no2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_no2.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_no2.Format = "000000"
         Me.txt_no2.GetNonFormatText = ""
@@ -323,7 +323,7 @@ Partial Class FrmHassouYotei
         '
         'dtp_hidukee
         '
-        Me.dtp_hidukee.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.日付型
+        Me.dtp_hidukee.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_hidukee.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_hidukee.Format = "yyyy/MM/dd"
         Me.dtp_hidukee.GetNonFormatText = ""
@@ -360,7 +360,7 @@ Partial Class FrmHassouYotei
         '
         'dtp_hidukes
         '
-        Me.dtp_hidukes.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.日付型
+        Me.dtp_hidukes.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_hidukes.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_hidukes.Format = "yyyy/MM/dd"
         Me.dtp_hidukes.GetNonFormatText = ""
@@ -578,7 +578,7 @@ Partial Class FrmHassouYotei
         '
         'dtp_e
         '
-        Me.dtp_e.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.日付型
+        Me.dtp_e.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_e.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_e.Format = "yyyy/MM/dd"
         Me.dtp_e.GetNonFormatText = ""
@@ -593,7 +593,7 @@ Partial Class FrmHassouYotei
         '
         'dtp_s
         '
-        Me.dtp_s.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.日付型
+        Me.dtp_s.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_s.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_s.Format = "yyyy/MM/dd"
         Me.dtp_s.GetNonFormatText = ""
@@ -608,7 +608,7 @@ Partial Class FrmHassouYotei
         '
         'mtb_me
         '
-        Me.mtb_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.半角数字のみ
+        Me.mtb_me.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_me.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_me.Format = "00"
         Me.mtb_me.GetNonFormatText = ""
@@ -623,7 +623,7 @@ Partial Class FrmHassouYotei
         '
         'mtb_ms
         '
-        Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.半角数字のみ
+        Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_ms.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_ms.Format = "00"
         Me.mtb_ms.GetNonFormatText = ""
@@ -638,7 +638,7 @@ Partial Class FrmHassouYotei
         '
         'mtb_y
         '
-        Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.半角数字のみ
+        Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.mtb_y.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.mtb_y.Format = "####"
         Me.mtb_y.GetNonFormatText = ""

@@ -224,7 +224,7 @@ Partial Class FrmListYoteiPreview
     '
     'mtb_y
     '
-    Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Num
+    Me.mtb_y.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
     Me.mtb_y.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
     Me.mtb_y.Format = "0000"
     Me.mtb_y.GetNonFormatText = ""
@@ -272,7 +272,7 @@ Partial Class FrmListYoteiPreview
     '
     'mtb_ms
     '
-    Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Num
+    Me.mtb_ms.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
     Me.mtb_ms.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
     Me.mtb_ms.Format = "00"
     Me.mtb_ms.GetNonFormatText = ""

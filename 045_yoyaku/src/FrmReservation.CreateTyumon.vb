@@ -177,7 +177,7 @@ Partial Public Class FrmReservation
         ' ListSyohin is read by the combo's SelectedIndex. Each product combo therefore needs a
         ' selection, and the list must keep the combo's item order.
         ls_syohin = Me.ListSyohin(Me.cmb_period_syohins.SelectedIndex)
-        ld_suryo = CDec(BlankCheckValue(lc_cmn.ReleaseFormatText(Me.txb_period_syohin_su.Text, "#,##0", ExTextBoxs.Cls_Cmn.EnumAvailableType.Numeric), TypeS.Num))
+        ld_suryo = CDec(BlankCheckValue(lc_cmn.ReleaseFormatText(Me.txb_period_syohin_su.Text, "#,##0", ExTextBoxs.Cls_Cmn.EnumAvailableType.None), TypeS.Num))
         bl_sts = lc_syohin.SearchKeySyohin(ls_syohin, ClsGloval.gs_company, Nothing, Nothing)
 
         If bl_sts = True Then
@@ -194,7 +194,7 @@ Partial Public Class FrmReservation
 
 
         ls_syohin = Me.ListSyohin(Me.cmb_period_syohins2.SelectedIndex)
-        ld_suryo = CDec(BlankCheckValue(lc_cmn.ReleaseFormatText(Me.txb_period_syohin_su2.Text, "#,##0", ExTextBoxs.Cls_Cmn.EnumAvailableType.Numeric), TypeS.Num))
+        ld_suryo = CDec(BlankCheckValue(lc_cmn.ReleaseFormatText(Me.txb_period_syohin_su2.Text, "#,##0", ExTextBoxs.Cls_Cmn.EnumAvailableType.None), TypeS.Num))
 
         bl_sts = lc_syohin.SearchKeySyohin(ls_syohin, ClsGloval.gs_company, Nothing, Nothing)
 
@@ -209,7 +209,7 @@ Partial Public Class FrmReservation
         ld_sum_juryo = ld_sum_juryo + ld_juryo
 
         ls_syohin = Me.ListSyohin(Me.cmb_period_syohins3.SelectedIndex)
-        ld_suryo = CDec(BlankCheckValue(lc_cmn.ReleaseFormatText(Me.txb_period_syohin_su3.Text, "#,##0", ExTextBoxs.Cls_Cmn.EnumAvailableType.Numeric), TypeS.Num))
+        ld_suryo = CDec(BlankCheckValue(lc_cmn.ReleaseFormatText(Me.txb_period_syohin_su3.Text, "#,##0", ExTextBoxs.Cls_Cmn.EnumAvailableType.None), TypeS.Num))
 
         bl_sts = lc_syohin.SearchKeySyohin(ls_syohin, ClsGloval.gs_company, Nothing, Nothing)
 

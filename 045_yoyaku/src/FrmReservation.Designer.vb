@@ -501,7 +501,7 @@ Partial Class FrmReservation
         'txt_period_cycle_su
         '
         Me.txt_period_cycle_su.AcceptsReturn = True
-        Me.txt_period_cycle_su.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.AlphaNum
+        Me.txt_period_cycle_su.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_period_cycle_su.GetNonFormatText = ""
         Me.txt_period_cycle_su.ImeMode = System.Windows.Forms.ImeMode.Disable
         Me.txt_period_cycle_su.Location = New System.Drawing.Point(179, 13)
@@ -514,7 +514,7 @@ Partial Class FrmReservation
         '
         'txb_period_syohin_su_sum
         '
-        Me.txb_period_syohin_su_sum.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Num
+        Me.txb_period_syohin_su_sum.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txb_period_syohin_su_sum.Enabled = False
         Me.txb_period_syohin_su_sum.Format = "#,##0"
         Me.txb_period_syohin_su_sum.GetNonFormatText = ""
@@ -530,7 +530,7 @@ Partial Class FrmReservation
         '
         'txb_period_syohin_su3
         '
-        Me.txb_period_syohin_su3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Num
+        Me.txb_period_syohin_su3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txb_period_syohin_su3.Format = "#,##0"
         Me.txb_period_syohin_su3.GetNonFormatText = ""
         Me.txb_period_syohin_su3.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -555,7 +555,7 @@ Partial Class FrmReservation
         '
         'txb_period_syohin_su2
         '
-        Me.txb_period_syohin_su2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Num
+        Me.txb_period_syohin_su2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txb_period_syohin_su2.Format = "#,##0"
         Me.txb_period_syohin_su2.GetNonFormatText = ""
         Me.txb_period_syohin_su2.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -606,7 +606,7 @@ Partial Class FrmReservation
         '
         'txb_period_syohin_su
         '
-        Me.txb_period_syohin_su.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Num
+        Me.txb_period_syohin_su.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txb_period_syohin_su.Format = "#,##0"
         Me.txb_period_syohin_su.GetNonFormatText = "1"
         Me.txb_period_syohin_su.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -758,7 +758,7 @@ Partial Class FrmReservation
         '
         'txb_spot_syohin_su_sum
         '
-        Me.txb_spot_syohin_su_sum.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Num
+        Me.txb_spot_syohin_su_sum.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txb_spot_syohin_su_sum.Enabled = False
         Me.txb_spot_syohin_su_sum.Format = "#,##0"
         Me.txb_spot_syohin_su_sum.GetNonFormatText = ""
@@ -787,7 +787,7 @@ Partial Class FrmReservation
         '
         'txb_spot_syohin_tanka1
         '
-        Me.txb_spot_syohin_tanka1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Num
+        Me.txb_spot_syohin_tanka1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txb_spot_syohin_tanka1.Format = "#,##0"
         Me.txb_spot_syohin_tanka1.GetNonFormatText = ""
         Me.txb_spot_syohin_tanka1.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -813,7 +813,7 @@ Partial Class FrmReservation
         '
         'txb_spot_syohin_amount_sum
         '
-        Me.txb_spot_syohin_amount_sum.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Num
+        Me.txb_spot_syohin_amount_sum.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txb_spot_syohin_amount_sum.Enabled = False
         Me.txb_spot_syohin_amount_sum.Format = "#,##0"
         Me.txb_spot_syohin_amount_sum.GetNonFormatText = ""
@@ -830,7 +830,7 @@ Partial Class FrmReservation
         '
         'txb_spot_syohin_amount3
         '
-        Me.txb_spot_syohin_amount3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Num
+        Me.txb_spot_syohin_amount3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txb_spot_syohin_amount3.Enabled = False
         Me.txb_spot_syohin_amount3.Format = "#,##0"
         Me.txb_spot_syohin_amount3.GetNonFormatText = ""
@@ -846,7 +846,7 @@ Partial Class FrmReservation
         '
         'txb_spot_syohin_amount2
         '
-        Me.txb_spot_syohin_amount2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Num
+        Me.txb_spot_syohin_amount2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txb_spot_syohin_amount2.Enabled = False
         Me.txb_spot_syohin_amount2.Format = "#,##0"
         Me.txb_spot_syohin_amount2.GetNonFormatText = ""
@@ -862,7 +862,7 @@ Partial Class FrmReservation
         '
         'txb_spot_syohin_su3
         '
-        Me.txb_spot_syohin_su3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Num
+        Me.txb_spot_syohin_su3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txb_spot_syohin_su3.Format = "#,##0"
         Me.txb_spot_syohin_su3.GetNonFormatText = ""
         Me.txb_spot_syohin_su3.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -877,7 +877,7 @@ Partial Class FrmReservation
         '
         'txb_spot_syohin_su2
         '
-        Me.txb_spot_syohin_su2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Num
+        Me.txb_spot_syohin_su2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txb_spot_syohin_su2.Format = "#,##0"
         Me.txb_spot_syohin_su2.GetNonFormatText = ""
         Me.txb_spot_syohin_su2.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -892,7 +892,7 @@ Partial Class FrmReservation
         '
         'txb_spot_syohin_tanka3
         '
-        Me.txb_spot_syohin_tanka3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Num
+        Me.txb_spot_syohin_tanka3.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txb_spot_syohin_tanka3.Format = "#,##0"
         Me.txb_spot_syohin_tanka3.GetNonFormatText = ""
         Me.txb_spot_syohin_tanka3.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -907,7 +907,7 @@ Partial Class FrmReservation
         '
         'txb_spot_syohin_tanka2
         '
-        Me.txb_spot_syohin_tanka2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Num
+        Me.txb_spot_syohin_tanka2.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txb_spot_syohin_tanka2.Format = "#,##0"
         Me.txb_spot_syohin_tanka2.GetNonFormatText = ""
         Me.txb_spot_syohin_tanka2.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -981,7 +981,7 @@ Partial Class FrmReservation
         '
         'txb_spot_syohin_amount1
         '
-        Me.txb_spot_syohin_amount1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Num
+        Me.txb_spot_syohin_amount1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txb_spot_syohin_amount1.Enabled = False
         Me.txb_spot_syohin_amount1.Format = "#,##0"
         Me.txb_spot_syohin_amount1.GetNonFormatText = ""
@@ -997,7 +997,7 @@ Partial Class FrmReservation
         '
         'txb_spot_syohin_su1
         '
-        Me.txb_spot_syohin_su1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Num
+        Me.txb_spot_syohin_su1.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txb_spot_syohin_su1.Format = "#,##0"
         Me.txb_spot_syohin_su1.GetNonFormatText = "1"
         Me.txb_spot_syohin_su1.ImeMode = System.Windows.Forms.ImeMode.Disable

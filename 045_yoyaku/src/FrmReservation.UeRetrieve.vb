@@ -359,7 +359,7 @@ Partial Public Class FrmReservation
 
                 ' The "#,##0" pattern groups thousands and drops decimals, e.g. 1234567 is shown
                 ' as "1,234,567".
-                txb_spot_syohin_tanka1.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_tanka1"), TypeS.Num), "#,##0", Cls_Cmn.EnumAvailableType.TypeN, txb_spot_syohin_tanka1.MaxLength)
+                txb_spot_syohin_tanka1.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_tanka1"), TypeS.Num), "#,##0", Cls_Cmn.EnumAvailableType.UInt, txb_spot_syohin_tanka1.MaxLength)
                 txb_spot_syohin_su1.Text = BlankCheckValue(dr.Item("spot_syohin_su1"), TypeS.Num)
                 txb_spot_syohin_amount1.Text = BlankCheckValue(dr.Item("spot_syohin_amount1"), TypeS.Num)
 
@@ -369,7 +369,7 @@ Partial Public Class FrmReservation
                     cmb_spot_syohin2.SelectedIndex = ListSyohin.IndexOf(dr.Item("spot_syohin_id2").ToString)
                 End If
 
-                txb_spot_syohin_tanka2.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_tanka2"), TypeS.Num), "#,##0", Cls_Cmn.EnumAvailableType.TypeN, txb_spot_syohin_tanka2.MaxLength)
+                txb_spot_syohin_tanka2.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_tanka2"), TypeS.Num), "#,##0", Cls_Cmn.EnumAvailableType.UInt, txb_spot_syohin_tanka2.MaxLength)
                 txb_spot_syohin_su2.Text = BlankCheckValue(dr.Item("spot_syohin_su2"), TypeS.Num)
                 txb_spot_syohin_amount2.Text = BlankCheckValue(dr.Item("spot_syohin_amount2"), TypeS.Num)
 
@@ -379,15 +379,15 @@ Partial Public Class FrmReservation
                     cmb_spot_syohin3.SelectedIndex = ListSyohin.IndexOf(dr.Item("spot_syohin_id3").ToString)
                 End If
 
-                txb_spot_syohin_tanka3.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_tanka3"), TypeS.Num), "#,##0", Cls_Cmn.EnumAvailableType.TypeN, txb_spot_syohin_tanka2.MaxLength)
+                txb_spot_syohin_tanka3.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_tanka3"), TypeS.Num), "#,##0", Cls_Cmn.EnumAvailableType.UInt, txb_spot_syohin_tanka2.MaxLength)
                 txb_spot_syohin_su3.Text = BlankCheckValue(dr.Item("spot_syohin_su3"), TypeS.Num)
                 txb_spot_syohin_amount3.Text = BlankCheckValue(dr.Item("spot_syohin_amount3"), TypeS.Num)
 
                 ' These replace the amounts written above with the formatted form, limited by the
                 ' length of the total box.
-                txb_spot_syohin_amount1.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_amount1"), TypeS.Num), "#,##0", Cls_Cmn.EnumAvailableType.TypeN, txb_spot_syohin_amount_sum.MaxLength)
-                txb_spot_syohin_amount2.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_amount2"), TypeS.Num), "#,##0", Cls_Cmn.EnumAvailableType.TypeN, txb_spot_syohin_amount_sum.MaxLength)
-                txb_spot_syohin_amount3.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_amount3"), TypeS.Num), "#,##0", Cls_Cmn.EnumAvailableType.TypeN, txb_spot_syohin_amount_sum.MaxLength)
+                txb_spot_syohin_amount1.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_amount1"), TypeS.Num), "#,##0", Cls_Cmn.EnumAvailableType.UInt, txb_spot_syohin_amount_sum.MaxLength)
+                txb_spot_syohin_amount2.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_amount2"), TypeS.Num), "#,##0", Cls_Cmn.EnumAvailableType.UInt, txb_spot_syohin_amount_sum.MaxLength)
+                txb_spot_syohin_amount3.Text = clsCmn.RestoreFormatText(BlankCheckValue(dr.Item("spot_syohin_amount3"), TypeS.Num), "#,##0", Cls_Cmn.EnumAvailableType.UInt, txb_spot_syohin_amount_sum.MaxLength)
 
                 ' When the count is empty the box keeps the value ue_new left in it.
                 If dr.Item("period_cycle_su").ToString <> Nothing Then

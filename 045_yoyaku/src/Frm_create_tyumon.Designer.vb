@@ -1125,7 +1125,7 @@ Partial Class Frm_create_tyumon
         '
         'dtp_nyukai
         '
-        Me.dtp_nyukai.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.sDate
+        Me.dtp_nyukai.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_nyukai.Font = New System.Drawing.Font("ＭＳ ゴシック", 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_nyukai.Format = "yyyy/MM/dd"
         Me.dtp_nyukai.GetNonFormatText = "20091231"

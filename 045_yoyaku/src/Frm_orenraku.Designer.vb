@@ -549,7 +549,7 @@ Partial Class Frm_orenraku
         '
         'txt_time
         '
-        Me.txt_time.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.数値型
+        Me.txt_time.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Number
         Me.txt_time.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_time.Format = "###0"
         Me.txt_time.GetNonFormatText = "10"
