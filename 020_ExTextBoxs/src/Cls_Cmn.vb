@@ -33,10 +33,6 @@ Public Class Cls_Cmn
         FullChar = CByte(128)
         ''' <summary>日付書式(yyyy/mm/dd)</summary>
         [Date] = CByte(160)
-        ''' <summary>呼び出し側が使う別名</summary>
-        Numeric = None : TypeN = UInt
-        DateType = [Date] : FORMAT_DATE = [Date] : NumberAndHyphen_And_Slash = [Date] : YYYYMMDD = [Date]
-        日付いずれも入力可 = [Date] : 日付数字 = [Date] : KanaSpace = [Date]
     End Enum
     Public Function ReleaseFormatText(ByVal nText As String, ByVal nFormat As String, ByVal uType As EnumAvailableType) As String
         Return (GetReleaseFormatText(nText, nFormat, CType(uType, Mod_Cmn.EnumAvailableType)))

@@ -31,23 +31,6 @@ Public Class ExTextBox
         FullChar = CByte(128)
         ''' <summary>日付書式(yyyy/mm/dd)</summary>
         [Date] = CByte(160)
-        ''' <summary>呼び出し側が使う別名</summary>
-        Num = Number : NumberOnly = Number : NumberType = Number : Numeric = Number : NumericOnly = Number : NumOnly = Number
-        [Integer] = Number : [Default] = Number : HanEisu = Number : HasKanji = Number : 半角英数のみ = Number : 数値のみ = Number
-        数値型 = Number : 数字のみ = Number : 半角数字のみ = Number : 半角数字 = Number : Kobetu = Number : Hankaku_Number_Only = Number
-        AvailableNumericHalf = Number : Hankaku = Number : MUSURYO = Number : AlphaNum = Number
-        SYOHINSU = UInt : COMBINE_Number = UInt : availableDefault = UInt
-        AvailableBothFullAndHalf = UValue
-        UpperEisu = HalfRoma
-        All = None : AllHiragana_Daku = FullChar : Hiragana = FullChar
-        DateType = [Date] : 日付数字 = [Date] : 日付型 = [Date] : 日付のみ = [Date] : DateNumber = [Date] : [DateTime] = [Date]
-        DateTimeOnly = [Date] : DateYYYYMMDD_slash = [Date] : HanslashYYYYMMDD = [Date] : Hankaku_Number_And_Slash = [Date]
-        HankakuSuji = [Date] : StringType = [Date] : sDate = [Date] : ハイフン許容 = [Date] : 数値と日付とコロン = [Date] : Numeric_Date = [Date]
-        [Decimal] = [Date] : HanAlphaNum = [Date] : Keta_Mae_0 = [Date] : Slash = [Date] : Hyphen = [Date]
-        AvailableAll = [Date] : AvailableContainsNegative = [Date] : AvailablFloatingNotAllowed = [Date] : AvailableZenkaku = [Date]
-        AvailableBinary = [Date] : AvailableHankaku = [Date] : AvailableNumeric = [Date] : AvailableAlphabetic = [Date]
-        AvailableKatakana = [Date] : AvailableHiragana = [Date] : COMBINE_Zenkaku_Hankaku = [Date] : COMBINE_Number_Hypen = [Date]
-        HalfNum = [Date] : Digit = [Date] : DATE_SEPARATED_BY_SLASH = [Date] : ENG_NUM = [Date]
     End Enum
     Public Event FormatChanged(ByVal sender As Object, ByVal e As System.EventArgs)
     Public Event Validate(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
