@@ -18,14 +18,6 @@ Public Class Cls_PrintJoken : Implements IDisposable
         TakuhaiPrint = 1 '宅配項目のみ印刷
         Buy = 3
         Syohin = 4
-        ' The names 026 and 021 write for the same choices
-        IraiOnly = 0
-        Print = 1
-        PrintOn = 1
-        PrintHittyaku = 2
-        ' The names 034 writes (the company, or nobody, as sender where the orderer is the recipient)
-        Gemini = 1
-        Zennou = 2
     End Enum
 
     ''' <summary>

@@ -587,9 +587,9 @@ Public Module mod_den
                         Else
                             takuhaisentaku = "0"
                         End If
-                        If joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.PrintOn Then '起動時から印字ＯＮ
+                        If joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.TakuhaiPrint Then '起動時から印字ＯＮ
                             takuhaisentakusyo = "1"
-                        ElseIf joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.PrintHittyaku Then '２回目までは毎回印字ＯＮ
+                        ElseIf joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.NonPrint Then '２回目までは毎回印字ＯＮ
                             takuhaisentakusyo = "2"
                         Else '印字ＯＦＦ
                             takuhaisentakusyo = "3"
@@ -754,9 +754,9 @@ Public Module mod_den
                         Else
                             takuhaisentaku = "0"
                         End If
-                        If joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.PrintOn Then '起動時から印字ＯＮ
+                        If joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.TakuhaiPrint Then '起動時から印字ＯＮ
                             takuhaisentakusyo = "1"
-                        ElseIf joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.PrintHittyaku Then '２回目までは毎回印字ＯＮ
+                        ElseIf joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.NonPrint Then '２回目までは毎回印字ＯＮ
                             takuhaisentakusyo = "2"
                         Else '印字ＯＦＦ
                             takuhaisentakusyo = "3"
@@ -923,9 +923,9 @@ Public Module mod_den
                         Else
                             takuhaisentaku = "0"
                         End If
-                        If joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.PrintOn Then '起動時から印字ＯＮ
+                        If joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.TakuhaiPrint Then '起動時から印字ＯＮ
                             takuhaisentakusyo = "1"
-                        ElseIf joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.PrintHittyaku Then '２回目までは毎回印字ＯＮ
+                        ElseIf joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.NonPrint Then '２回目までは毎回印字ＯＮ
                             takuhaisentakusyo = "2"
                         Else '印字ＯＦＦ
                             takuhaisentakusyo = "3"
@@ -1253,9 +1253,9 @@ Public Module mod_den
                             Else
                                 takuhaisentaku = "0"
                             End If
-                            If joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.PrintOn Then '起動時から印字ＯＮ
+                            If joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.TakuhaiPrint Then '起動時から印字ＯＮ
                                 takuhaisentakusyo = "1"
-                            ElseIf joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.PrintHittyaku Then '２回目までは毎回印字ＯＮ
+                            ElseIf joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.NonPrint Then '２回目までは毎回印字ＯＮ
                                 takuhaisentakusyo = "2"
                             Else '印字ＯＦＦ
                                 takuhaisentakusyo = "3"
@@ -1401,9 +1401,9 @@ Public Module mod_den
                             Else
                                 takuhaisentaku = "0"
                             End If
-                            If joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.PrintOn Then '起動時から印字ＯＮ
+                            If joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.TakuhaiPrint Then '起動時から印字ＯＮ
                                 takuhaisentakusyo = "1"
-                            ElseIf joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.PrintHittyaku Then '２回目までは毎回印字ＯＮ
+                            ElseIf joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.NonPrint Then '２回目までは毎回印字ＯＮ
                                 takuhaisentakusyo = "2"
                             Else '印字ＯＦＦ
                                 takuhaisentakusyo = "3"
@@ -1554,9 +1554,9 @@ Public Module mod_den
                             Else
                                 takuhaisentaku = "0"
                             End If
-                            If joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.PrintOn Then '起動時から印字ＯＮ
+                            If joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.TakuhaiPrint Then '起動時から印字ＯＮ
                                 takuhaisentakusyo = "1"
-                            ElseIf joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.PrintHittyaku Then '２回目までは毎回印字ＯＮ
+                            ElseIf joken.TakuhaiPrinting = cls.Cls_PrintJoken.TakuhaiPrint.NonPrint Then '２回目までは毎回印字ＯＮ
                                 takuhaisentakusyo = "2"
                             Else '印字ＯＦＦ
                                 takuhaisentakusyo = "3"

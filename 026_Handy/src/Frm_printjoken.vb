@@ -177,11 +177,11 @@ Public Class Frm_printjoken
         End If
 
         If rb_takuhai_print.Checked = True Then
-            PrintJoken.TakuhaiPrinting = TakuhaiPrint.Print
+            PrintJoken.TakuhaiPrinting = TakuhaiPrint.TakuhaiPrint
         ElseIf rb_irai_nonprint.Checked = True Then
             PrintJoken.TakuhaiPrinting = TakuhaiPrint.NonPrint
         Else
-            PrintJoken.TakuhaiPrinting = TakuhaiPrint.IraiOnly
+            PrintJoken.TakuhaiPrinting = TakuhaiPrint.IraiPrint
         End If
 
         If chk_uketuke_print.Checked = True Then
@@ -255,7 +255,7 @@ Public Class Frm_printjoken
             chk_hassou_print.Checked = False
         End If
 
-        If PrintJoken.TakuhaiPrinting = Cls_PrintJoken.TakuhaiPrint.Print Then
+        If PrintJoken.TakuhaiPrinting = Cls_PrintJoken.TakuhaiPrint.TakuhaiPrint Then
             rb_takuhai_print.Checked = True
         ElseIf PrintJoken.TakuhaiPrinting = Cls_PrintJoken.TakuhaiPrint.NonPrint Then
             rb_irai_nonprint.Checked = True
@@ -563,10 +563,10 @@ Public Class Frm_printjoken
         PrrSender.yagou = Buy.Customer_name2
         PrrSender.zip = Buy.Customer_zip
 
-        ' Sender substitution applies only when sender and recipient share a customer id. Print
-        ' puts the company's own details in the sender fields, NonPrint blanks them, and IraiOnly
+        ' Sender substitution applies only when sender and recipient share a customer id. TakuhaiPrint
+        ' puts the company's own details in the sender fields, NonPrint blanks them, and IraiPrint
         ' keeps the sender as is.
-        If PrintJoken.TakuhaiPrinting = Cls_PrintJoken.TakuhaiPrint.Print Then
+        If PrintJoken.TakuhaiPrinting = Cls_PrintJoken.TakuhaiPrint.TakuhaiPrint Then
             '依頼主と届け先が同じ場合は設定をかえる
             If Buy.Customer_id = BuyDetail.Customer_id Then
                 Dim clc As New Cls_company

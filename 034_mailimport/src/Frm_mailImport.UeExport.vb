@@ -253,10 +253,10 @@ Partial Public Class Frm_mailImport
             detail(5) = detail(5).Substring(0, 13)
         End If
 
-        ' When the orderer is also the recipient, Gemini printing puts the company in the sender
-        ' columns and Zennou printing leaves them blank. Every other case uses the orderer.
+        ' When the orderer is also the recipient, TakuhaiPrint printing puts the company in the sender
+        ' columns and NonPrint printing leaves them blank. Every other case uses the orderer.
         If buy.Customer_id = buydetail.Customer_id And
-            j.TakuhaiPrinting = Cls.Cls_PrintJoken.TakuhaiPrint.Gemini Then
+            j.TakuhaiPrinting = Cls.Cls_PrintJoken.TakuhaiPrint.TakuhaiPrint Then
             detail(6) = (company_name).Replace(" ", "　")
             detail(7) = ""
             detail(8) = Company_zip.PadRight(7, " ").Insert(3, "-")
@@ -271,7 +271,7 @@ Partial Public Class Frm_mailImport
             End If
         Else
             If buy.Customer_id = buydetail.Customer_id And
-            j.TakuhaiPrinting = Cls.Cls_PrintJoken.TakuhaiPrint.Zennou Then
+            j.TakuhaiPrinting = Cls.Cls_PrintJoken.TakuhaiPrint.NonPrint Then
                 detail(6) = ""
                 detail(7) = ""
                 detail(8) = ""
