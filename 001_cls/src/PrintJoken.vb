@@ -28,11 +28,6 @@ Public Class Cls_PrintJoken : Implements IDisposable
         OkuriOnly = 1
         KogutiOnly = 2
         OkuriKogutiBoth = 3
-        ' The names 026 and 031 write for the same choices
-        PrintOnly = 1
-        PrintKoguti = 2
-        小口 = 2
-        Print_and_Koguti = 3
     End Enum
 
     ''' <summary>

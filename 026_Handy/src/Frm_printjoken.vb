@@ -145,7 +145,7 @@ Public Class Frm_printjoken
             cbo_koguti_print.Enabled = False
         Else
             GetIniFile("OKURIJOU", "koguti_print_kbn", W_code)
-            ' A missing key defaults to "1", the value SetData uses for PrintOnly.
+            ' A missing key defaults to "1", the value SetData uses for OkuriOnly.
             If W_code = "" Or W_code = Nothing Then W_code = "1"
 
             cbo_koguti_print.SelectedValue = W_code
@@ -333,11 +333,11 @@ Public Class Frm_printjoken
 
         ' Any unknown value falls back to "1".
         Select Case PrintJoken.KogutiPrint
-            Case Koguti.PrintOnly
+            Case Koguti.OkuriOnly
                 cbo_koguti_print.SelectedValue = "1"
-            Case Koguti.PrintKoguti
+            Case Koguti.KogutiOnly
                 cbo_koguti_print.SelectedValue = "2"
-            Case Koguti.Print_and_Koguti
+            Case Koguti.OkuriKogutiBoth
                 cbo_koguti_print.SelectedValue = "3"
             Case Else
                 cbo_koguti_print.SelectedValue = "1"
@@ -721,7 +721,7 @@ Public Class Frm_printjoken
 
         '印刷処理呼び出し
         Select Case PrintJoken.KogutiPrint
-            Case Cls_PrintJoken.Koguti.PrintOnly
+            Case Cls_PrintJoken.Koguti.OkuriOnly
                 Dim w_print As String = ""
 
                 w_print = print.mod_den.f_get_print_exe(BuyDetail.dentype, PrtCustomer, PrrSender, prtsyohin, System.Convert.ToDecimal(BuyDetail.print_su), PrintJoken.HasouPrint, PrintJoken.PreviewFlg, ClsGloval.gs_company, PrintJoken, Nothing, Nothing)
@@ -734,7 +734,7 @@ Public Class Frm_printjoken
                     Return False
                 End If
 
-            Case Cls_PrintJoken.Koguti.PrintKoguti
+            Case Cls_PrintJoken.Koguti.KogutiOnly
                 '小口印刷のみ
                 Dim w_print As String = ""
 
@@ -753,7 +753,7 @@ Public Class Frm_printjoken
                     End If
 
                 End If
-            Case Cls_PrintJoken.Koguti.Print_and_Koguti
+            Case Cls_PrintJoken.Koguti.OkuriKogutiBoth
                 '両方印刷するとき
                 Dim w_print As String = ""
                 'まずは依頼主印刷
@@ -1184,13 +1184,13 @@ Public Class Frm_printjoken
         Dim al As System.Collections.ArrayList = _
             New System.Collections.ArrayList()
 
-        ' In small-parcel mode only PrintKoguti is offered; otherwise the choices are PrintOnly
-        ' and Print_and_Koguti.
+        ' In small-parcel mode only KogutiOnly is offered; otherwise the choices are OkuriOnly
+        ' and OkuriKogutiBoth.
         If ibl_koguti = True Then
-            al.Add(New cmn.clsComboList(Koguti.PrintKoguti, "小口伝票の印刷"))
+            al.Add(New cmn.clsComboList(Koguti.KogutiOnly, "小口伝票の印刷"))
         Else
-            al.Add(New cmn.clsComboList(Koguti.PrintOnly, "送り状のみ印刷"))
-            al.Add(New cmn.clsComboList(Koguti.Print_and_Koguti, "送り状と小口伝票を印刷(異なるプリンタの設定が必要です)"))
+            al.Add(New cmn.clsComboList(Koguti.OkuriOnly, "送り状のみ印刷"))
+            al.Add(New cmn.clsComboList(Koguti.OkuriKogutiBoth, "送り状と小口伝票を印刷(異なるプリンタの設定が必要です)"))
         End If
 
         cbo_koguti_print.DataSource = al

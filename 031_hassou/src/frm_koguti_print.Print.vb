@@ -301,7 +301,7 @@ Partial Public Class frm_koguti_print
                             MessageBox.Show("印刷発行の呼び出しに失敗しました。" & vbCrLf & rt1)
                             Return False
                         End If
-                    Case cls.Cls_PrintJoken.Koguti.小口
+                    Case cls.Cls_PrintJoken.Koguti.KogutiOnly
                         If str_detail.KogutiDentype <> "" Then
                             ' The small-package slip shows the normal and small-package counts
                             ' added together, but prints print_su_koguti copies. For example,
