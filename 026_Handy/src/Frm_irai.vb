@@ -14,7 +14,7 @@ Public Class Frm_irai
 
         ' Cleared on every Load, so btn_onaji does nothing until a previous sender id is set.
         BeforeIraiId = ""
-        RowStatus = kihon.EnumRowStatus.Added
+        RowStatus = kihon.EnumRowStatus.NewRow
 
         PrintJoken = New cls.Cls_PrintJoken()
 
@@ -159,7 +159,7 @@ Public Class Frm_irai
 
                 ' The screen is cleared for the next order only while adding. Otherwise the
                 ' entered sender stays on screen.
-                If RowStatus = kihon.EnumRowStatus.Added Then
+                If RowStatus = kihon.EnumRowStatus.NewRow Then
                     ue_new()
                 End If
 

@@ -414,7 +414,7 @@ Public Class Frm_printjoken
         ' rolls back all three. The header is written only when RowStatus is Normal.
         Try
             '更新処理
-            If RowStatus = kihon.EnumRowStatus.Normal Then
+            If RowStatus = kihon.EnumRowStatus.NewRow Then
                 'ヘッダー更新
                 If UpdHeader(Buy, con, tx) = False Then
                     tx.Rollback()

@@ -22,13 +22,6 @@ Public Module Mod_Enum
         NewRow = 0
         ModifyRow = 1
         NewRowAfter = 2
-        ' the names 045 writes
-        Registor = 0
-        Modify = 1
-        status_update = 1
-        ' the names 026 writes (a new order: header and detail)
-        Added = 0
-        Normal = 0
         None = -1
     End Enum
 
@@ -37,13 +30,8 @@ Public Module Mod_Enum
         Customer = 0
         Uketuke = 1
         Tyumonsyo = 2
-        Chumonsyo = 2
         PrintTaisyo = 3
         Jutyu = 4
-        ' the names 045 writes
-        FromFrmComplete = 1
-        Frm_create_tyumon = 2
-        Konyaku = 2
     End Enum
 
     ''' <summary>お客様区分</summary>
@@ -53,9 +41,6 @@ Public Module Mod_Enum
         Todoke = 2
         Seikyu = 3
         Kazoku = 4
-        ' the names 045 writes
-        Tomdoke = 2
-        customer = 0
     End Enum
 
     ''' <summary>登録区分</summary>

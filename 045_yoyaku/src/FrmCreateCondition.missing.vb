@@ -376,12 +376,12 @@ Partial Public Class FrmCreateCondition
         Dim fcust As New kihon.Frm_cust
         fcust.SetValue(GetValue)
         If id.Trim = "" Then
-            fcust.RowStatus = kihon.EnumRowStatus.Registor
+            fcust.RowStatus = kihon.EnumRowStatus.NewRow
         Else
-            fcust.RowStatus = kihon.EnumRowStatus.Modify
+            fcust.RowStatus = kihon.EnumRowStatus.ModifyRow
             fcust.il_custid = id.Trim
         End If
-        fcust.ParentFrm = kihon.EnumParentFrm.FromFrmComplete
+        fcust.ParentFrm = kihon.EnumParentFrm.Uketuke
         fcust.CustKbn = kbn
         AddHandler fcust.Add_After_Customer, after
         fcust.ShowDialog()

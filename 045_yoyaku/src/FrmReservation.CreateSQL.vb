@@ -568,8 +568,8 @@ Partial Public Class FrmReservation
         ' The customer form gets the same object this screen holds, so both work against the same
         ' company and connection settings.
         fcust.SetValue(GetValue)
-        fcust.RowStatus = EnumRowStatus.Registor
-        fcust.ParentFrm = EnumParentFrm.FromFrmComplete
+        fcust.RowStatus = EnumRowStatus.NewRow
+        fcust.ParentFrm = EnumParentFrm.Uketuke
         fcust.CustKbn = EnumCustomerKbn.Irai
         ' The handler lets this screen receive the customer saved in the dialog.
         AddHandler fcust.Add_After_Customer, AddressOf Me.AddcustomerIrai
@@ -586,11 +586,11 @@ Partial Public Class FrmReservation
     Private Sub 修正ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 修正ToolStripMenuItem.Click
         Dim fcust As Frm_cust = New Frm_cust
         fcust.SetValue(GetValue)
-        fcust.RowStatus = EnumRowStatus.Modify
+        fcust.RowStatus = EnumRowStatus.ModifyRow
         ' The requester id label must hold a whole number. Empty or non-numeric text throws here,
         ' before the dialog opens.
         fcust.il_custid = Convert.ToInt64(Me.lbl_irai_id.Text)
-        fcust.ParentFrm = EnumParentFrm.FromFrmComplete
+        fcust.ParentFrm = EnumParentFrm.Uketuke
         fcust.CustKbn = EnumCustomerKbn.Irai
         AddHandler fcust.Add_After_Customer, AddressOf Me.AddcustomerIrai
         fcust.ShowDialog()
@@ -609,8 +609,8 @@ Partial Public Class FrmReservation
     Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
         Dim fcust As Frm_cust = New Frm_cust
         fcust.SetValue(GetValue)
-        fcust.RowStatus = EnumRowStatus.Registor
-        fcust.ParentFrm = EnumParentFrm.FromFrmComplete
+        fcust.RowStatus = EnumRowStatus.NewRow
+        fcust.ParentFrm = EnumParentFrm.Uketuke
         fcust.CustKbn = EnumCustomerKbn.Seikyu
         AddHandler fcust.Add_After_Customer, AddressOf Me.Addcustomer_Seikyu
         fcust.ShowDialog()
@@ -625,10 +625,10 @@ Partial Public Class FrmReservation
     Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
         Dim fcust As Frm_cust = New Frm_cust
         fcust.SetValue(GetValue)
-        fcust.RowStatus = EnumRowStatus.Modify
+        fcust.RowStatus = EnumRowStatus.ModifyRow
         ' The billing id label must hold a whole number, or Convert.ToInt64 throws.
         fcust.il_custid = Convert.ToInt64(Me.lbl_seikyu_id.Text)
-        fcust.ParentFrm = EnumParentFrm.FromFrmComplete
+        fcust.ParentFrm = EnumParentFrm.Uketuke
         fcust.CustKbn = EnumCustomerKbn.Seikyu
         AddHandler fcust.Add_After_Customer, AddressOf Me.Addcustomer_Seikyu
         fcust.ShowDialog()
@@ -647,9 +647,9 @@ Partial Public Class FrmReservation
     Private Sub ToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem3.Click
         Dim fCust As Frm_cust = New Frm_cust
         fCust.SetValue(GetValue)
-        fCust.RowStatus = EnumRowStatus.Registor
-        fCust.ParentFrm = EnumParentFrm.FromFrmComplete
-        fCust.CustKbn = EnumCustomerKbn.Tomdoke
+        fCust.RowStatus = EnumRowStatus.NewRow
+        fCust.ParentFrm = EnumParentFrm.Uketuke
+        fCust.CustKbn = EnumCustomerKbn.Todoke
         AddHandler fCust.Add_After_Customer, AddressOf Me.AddcustomerTodoke
         fCust.ShowDialog()
         fCust.Dispose()
@@ -663,11 +663,11 @@ Partial Public Class FrmReservation
     Private Sub ToolStripMenuItem4_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem4.Click
         Dim fcust As Frm_cust = New Frm_cust
         fcust.SetValue(GetValue)
-        fcust.RowStatus = EnumRowStatus.Modify
+        fcust.RowStatus = EnumRowStatus.ModifyRow
         ' The delivery id label must hold a whole number, or Convert.ToInt64 throws.
         fcust.il_custid = Convert.ToInt64(Me.lbl_todoke_id.Text)
-        fcust.ParentFrm = EnumParentFrm.FromFrmComplete
-        fcust.CustKbn = EnumCustomerKbn.Tomdoke
+        fcust.ParentFrm = EnumParentFrm.Uketuke
+        fcust.CustKbn = EnumCustomerKbn.Todoke
         AddHandler fcust.Add_After_Customer, AddressOf Me.AddcustomerTodoke
         fcust.ShowDialog()
         fcust.Dispose()

@@ -305,7 +305,7 @@ Partial Public Class Frm_create_tyumon
         Dim f_siborikomi_frm As Frm_siborikomi
 
         f_siborikomi_frm = New Frm_siborikomi
-        f_siborikomi_frm.ParentFrm = EnumParentFrm.Konyaku
+        f_siborikomi_frm.ParentFrm = EnumParentFrm.Tyumonsyo
         f_siborikomi_frm.CustEnabled = True
         f_siborikomi_frm.SetValue(ClsGloval)
         f_siborikomi_frm.ShowDialog()

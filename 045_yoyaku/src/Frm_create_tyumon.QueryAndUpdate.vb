@@ -653,9 +653,9 @@ Partial Public Class Frm_create_tyumon
                 Dim dlg As New kihon.Frm_cust
                 dlg.SetValue(ClsGloval)
                 dlg.il_custid = fps_list.Cells(selectrow, 22).Value
-                dlg.ParentFrm = kihon.EnumParentFrm.Frm_create_tyumon
-                dlg.CustKbn = kihon.EnumCustomerKbn.customer
-                dlg.RowStatus = kihon.EnumRowStatus.status_update
+                dlg.ParentFrm = kihon.EnumParentFrm.Tyumonsyo
+                dlg.CustKbn = kihon.EnumCustomerKbn.All
+                dlg.RowStatus = kihon.EnumRowStatus.ModifyRow
                 ' The dialog reports edits through ChangedCustomer while it is open.
                 AddHandler dlg.ChangedCustomer, AddressOf ChangedCustomer
                 dlg.ShowDialog()

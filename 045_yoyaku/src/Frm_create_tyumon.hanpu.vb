@@ -146,8 +146,8 @@ Partial Public Class Frm_create_tyumon
     Private Sub cb_new_cust_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cb_new_cust.Click
         Dim fcust As New kihon.Frm_cust
         fcust.SetValue(ClsGloval)
-        fcust.RowStatus = kihon.EnumRowStatus.Registor
-        fcust.ParentFrm = kihon.EnumParentFrm.FromFrmComplete
+        fcust.RowStatus = kihon.EnumRowStatus.NewRow
+        fcust.ParentFrm = kihon.EnumParentFrm.Uketuke
         fcust.CustKbn = kihon.EnumCustomerKbn.Irai
         AddHandler fcust.Add_After_Customer, Sub(list As List(Of StrCustomer))
                                                  If list.Count > 0 Then AddMember(list(0).Customer_id)
@@ -304,9 +304,9 @@ Partial Public Class Frm_create_tyumon
             Case 6
                 Dim fcust As New kihon.Frm_cust
                 fcust.SetValue(ClsGloval)
-                fcust.RowStatus = kihon.EnumRowStatus.Modify
+                fcust.RowStatus = kihon.EnumRowStatus.ModifyRow
                 fcust.il_custid = fps_hanpu.Cells(row, 24).Value.ToString
-                fcust.ParentFrm = kihon.EnumParentFrm.FromFrmComplete
+                fcust.ParentFrm = kihon.EnumParentFrm.Uketuke
                 fcust.CustKbn = kihon.EnumCustomerKbn.Irai
                 fcust.ShowDialog()
                 fcust.Dispose()

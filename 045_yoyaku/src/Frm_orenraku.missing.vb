@@ -90,7 +90,7 @@ Partial Public Class Frm_orenraku
 
     Private Sub cb_search_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cb_search.Click
         Dim frm As New kihon.Frm_siborikomi
-        frm.ParentFrm = kihon.EnumParentFrm.Konyaku
+        frm.ParentFrm = kihon.EnumParentFrm.Tyumonsyo
         frm.CustEnabled = True
         frm.SetValue(ClsGloval)
         frm.ShowDialog()
