@@ -19,12 +19,12 @@ Partial Public Class frm_uketuke
         Dim cls_sekyu_meisai As New seikyu.Frm_seikyu_meisai()
         cls_sekyu_meisai.SetValue(Hassou.ClsGloval)
         cls_sekyu_meisai.w_title = "請求書印刷"
-        cls_sekyu_meisai.ParentFrm = seikyu.EnumParentFrm.brother
+        cls_sekyu_meisai.ParentFrm = seikyu.EnumParentFrm.TyumonUketuke
         cls_sekyu_meisai.il_seikyuno = ll_seikyuno
         ' This format, with a colon before milliseconds, must stay identical to the one used to
         ' build the string, or ParseExact throws.
         cls_sekyu_meisai.idt_regdt = Date.ParseExact(ldt_today, "yyyy/MM/dd HH:mm:ss:fff", Nothing)
-        cls_sekyu_meisai.DtKbn = seikyu.EnumDtKbn.uketukedt    '2018/02/07:追加品発送_受付日追加
+        cls_sekyu_meisai.DtKbn = seikyu.EnumDtKbn.Uketuke    '2018/02/07:追加品発送_受付日追加
         ' Start and end are the same acceptance date, so the invoice covers just this order's day;
         ' a non-date text throws here.
         cls_sekyu_meisai.idt_s = Convert.ToDateTime(txt_uke_dt.Text)

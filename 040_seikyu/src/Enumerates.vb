@@ -8,7 +8,6 @@ Public Enum EnumDtKbn
     Hassou = 1  '発送
     Seikyu = 2  '請求
     yotei = 3   '・・・ここから未定(9/17)請求日付内訳
-    uketukedt = Uketuke
 End Enum
 
 ''' <summary>
@@ -36,7 +35,6 @@ Public Enum EnumParentFrm
     TyumonUketuke = 2
     SeikyuSyokai = 3
     SeikyuSyokaiIkkau = 4
-    brother = TyumonUketuke
 End Enum
 
 ''' <summary>
