@@ -245,7 +245,7 @@ Partial Public Class Frm_Menu
 
         frmSeasonPrint.w_title = "注文書一括印刷"
 
-        frmSeasonPrint.MenuKbn = season.EnumMenuKbn.ch
+        frmSeasonPrint.MenuKbn = season.EnumMenuKbn.Tyumonsyo
 
         frmSeasonPrint.ShowDialog()
 
@@ -263,7 +263,7 @@ Partial Public Class Frm_Menu
 
         frmSeasonPrint.w_title = "はがき･ラベル印刷"
 
-        frmSeasonPrint.MenuKbn = season.EnumMenuKbn.ss
+        frmSeasonPrint.MenuKbn = season.EnumMenuKbn.Hagaki
 
         frmSeasonPrint.ShowDialog()
 
@@ -280,7 +280,7 @@ Partial Public Class Frm_Menu
 
         frmSeasonPrint.w_title = "郵便取扱票印刷"
 
-        frmSeasonPrint.MenuKbn = season.EnumMenuKbn.yu
+        frmSeasonPrint.MenuKbn = season.EnumMenuKbn.Toriatukai
 
         frmSeasonPrint.ShowDialog()
 
@@ -300,7 +300,7 @@ Partial Public Class Frm_Menu
 
         FrmCustomer.w_title = "お客様名簿印刷"
 
-        FrmCustomer.MenuKbn = EnumMenuKbn.cu
+        FrmCustomer.MenuKbn = EnumMenuKbn.CustMeibo
 
         FrmCustomer.ShowDialog()
 
@@ -318,7 +318,7 @@ Partial Public Class Frm_Menu
 
         frmSyohinPrint.w_title = "購入商品名簿印刷"
 
-        frmSyohinPrint.MenuKbn = season.EnumMenuKbn.ca
+        frmSyohinPrint.MenuKbn = season.EnumMenuKbn.SyohinMeibo
 
         frmSyohinPrint.ShowDialog()
 
@@ -352,7 +352,7 @@ Partial Public Class Frm_Menu
 
         frmSyohinPrint.w_title = "購入商品名簿印刷"
 
-        frmSyohinPrint.MenuKbn = season.EnumMenuKbn.ca
+        frmSyohinPrint.MenuKbn = season.EnumMenuKbn.SyohinMeibo
 
         frmSyohinPrint.ShowDialog()
 

@@ -7,9 +7,4 @@ Public Enum EnumMenuKbn
     Toriatukai
     CustMeibo
     SyohinMeibo
-    ch = Tyumonsyo
-    ss = Hagaki
-    yu = Toriatukai
-    cu = CustMeibo
-    ca = SyohinMeibo
 End Enum

@@ -73,7 +73,7 @@ Public Class SeasonJobsTest
         Company("S11", "998", "SA11", "KA11")
         Dim messages = Dialogs.CollectMessages()
         Dim started = Date.Now.AddSeconds(-1)
-        Using form = Open("S11", season.EnumMenuKbn.ch, "注文書一括印刷")
+        Using form = Open("S11", season.EnumMenuKbn.Tyumonsyo, "注文書一括印刷")
             Dim combo = Find(Of ComboBox)(form, "cbo_dentype")
             Assert.Equal("TYPE998", combo.Text)
             ' 条件 dialog → preview → 印刷 → the print dialog → close the preview.
@@ -115,7 +115,7 @@ Public Class SeasonJobsTest
         Company("S12", "51", "SATO", "KATO")
         Dim messages = Dialogs.CollectMessages()
         Dim started = Date.Now.AddSeconds(-1)
-        Using form = Open("S12", season.EnumMenuKbn.yu, "郵便取扱票印刷")
+        Using form = Open("S12", season.EnumMenuKbn.Toriatukai, "郵便取扱票印刷")
             Assert.Equal("TYPE51", Find(Of ComboBox)(form, "cbo_dentype").Text)
             WhenShown("Frm_con_yubintoriatukai", Sub(con)
                                                      Find(Of Control)(con, "txt_print_amount").Text = "1500"
@@ -153,7 +153,7 @@ Public Class SeasonJobsTest
         Db.Exec("UPDATE Customer SET Customer_tel = '03-1313-0002' WHERE company_cd = 'S13' AND Customer_id = 2")
         Dim messages = Dialogs.CollectMessages()
         Dim started = Date.Now.AddSeconds(-1)
-        Using form = Open("S13", season.EnumMenuKbn.ss, "はがき・ラベル印刷")
+        Using form = Open("S13", season.EnumMenuKbn.Hagaki, "はがき・ラベル印刷")
             Assert.Equal("TYPE52", Find(Of ComboBox)(form, "cbo_dentype").Text)
             WhenShown("Frm_con_hagaki", Sub(con) Press(con, "cb_ok"))
             Press(form, "cb_print")
@@ -182,7 +182,7 @@ Public Class SeasonJobsTest
             Press(f, "cb_update")
         End Using
         Dim started = Date.Now.AddSeconds(-1)
-        Using form = Open("S43", season.EnumMenuKbn.ss, "はがき・ラベル印刷")
+        Using form = Open("S43", season.EnumMenuKbn.Hagaki, "はがき・ラベル印刷")
             Dim combo = Find(Of ComboBox)(form, "cbo_dentype")
             combo.SelectedIndex = combo.Items.IndexOf("封筒(角形2号)")
             WhenShown("Frm_con_hagaki", Sub(con) Press(con, "cb_ok"))
@@ -197,7 +197,7 @@ Public Class SeasonJobsTest
         Company("S14", "52", "SA14", "KA14")
         Dim messages = Dialogs.CollectMessages()
         Dim started = Date.Now.AddSeconds(-1)
-        Using form = Open("S14", season.EnumMenuKbn.ss, "はがき・ラベル印刷")
+        Using form = Open("S14", season.EnumMenuKbn.Hagaki, "はがき・ラベル印刷")
             Dim combo = Find(Of ComboBox)(form, "cbo_dentype")
             combo.SelectedIndex = combo.Items.IndexOf("A4 12面(2列×6段)")
             PrintFromPreview("Frm_Preview_Free")
@@ -218,7 +218,7 @@ Public Class SeasonJobsTest
         Company("S15", "998", "SA15", "KA15")
         Dim messages = Dialogs.CollectMessages()
         Dim started = Date.Now.AddSeconds(-1)
-        Using form = Open("S15", season.EnumMenuKbn.cu, "お客様名簿印刷")
+        Using form = Open("S15", season.EnumMenuKbn.CustMeibo, "お客様名簿印刷")
             Assert.Equal("お客様名簿(改ページあり)", Find(Of ComboBox)(form, "cbo_dentype").Text)
             PrintFromPreview("Frm_Preview")
             Press(form, "cb_print")
@@ -234,7 +234,7 @@ Public Class SeasonJobsTest
     Public Sub OrderFormsNeedATickedCustomer()
         Company("S16", "998", "SATO")
         Dim messages = Dialogs.CollectMessages()
-        Using form = Open("S16", season.EnumMenuKbn.ch, "注文書一括印刷")
+        Using form = Open("S16", season.EnumMenuKbn.Tyumonsyo, "注文書一括印刷")
             Press(form, "cb_off")
             Press(form, "cb_print")
             Application.DoEvents()
@@ -251,7 +251,7 @@ Public Class SeasonJobsTest
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".csv")
         Dim messages = Dialogs.CollectMessages()
         Dim proposed As List(Of String)
-        Using form = Open("S17", season.EnumMenuKbn.cu, "お客様名簿印刷")
+        Using form = Open("S17", season.EnumMenuKbn.CustMeibo, "お客様名簿印刷")
             Press(form, "cb_off")
             Assert.Equal("CSVデータ出力", Find(Of Button)(form, "cb_export").Text)
             proposed = Dialogs.AnswerFileDialog(file)
@@ -301,7 +301,7 @@ Public Class SeasonJobsTest
         Db.Exec("INSERT INTO Combination (Irainin_id, Todoke_id, company_cd) VALUES (1, 1, 'S19'), (2, 4, 'S19'), (3, 3, 'S19')")
         Dim messages = Dialogs.CollectMessages()
         Dim started = Date.Now.AddSeconds(-1)
-        Using form = Open("S19", season.EnumMenuKbn.ch, "注文書一括印刷")
+        Using form = Open("S19", season.EnumMenuKbn.Tyumonsyo, "注文書一括印刷")
             WhenShown("Frm_siborikomi", Sub(dlg)
                                             Find(Of CheckBox)(dlg, "chk_family").Checked = True
                                             Press(dlg, "cb_search")
@@ -331,7 +331,7 @@ Public Class SeasonJobsTest
         End Using
         Dim messages = Dialogs.CollectMessages()
         Dim started = Date.Now.AddSeconds(-1)
-        Using form = Open("S20", season.EnumMenuKbn.ss, "はがき・ラベル印刷")
+        Using form = Open("S20", season.EnumMenuKbn.Hagaki, "はがき・ラベル印刷")
             Dim combo = Find(Of ComboBox)(form, "cbo_dentype")
             combo.SelectedIndex = combo.Items.IndexOf("はがき・封筒(フリーレイアウト)")
             WhenShown("Frm_con_hagakiFree", Sub(con)
@@ -358,7 +358,7 @@ Public Class SeasonJobsTest
     Public Sub SinglePrintListsTheTickedCustomersOnlyForOrderForms()
         Company("S21", "998", "SATO", "KATO")
         Dim messages = Dialogs.CollectMessages()
-        Using form = Open("S21", season.EnumMenuKbn.ch, "注文書一括印刷")
+        Using form = Open("S21", season.EnumMenuKbn.Tyumonsyo, "注文書一括印刷")
             Dim sheet = Find(Of FpSpread)(form, "fp_list").ActiveSheet
             sheet.Cells(0, 3).Value = False
             Dim listed As String() = Nothing
@@ -397,7 +397,7 @@ Public Class SeasonJobsTest
         End Using
         Dim messages = Dialogs.CollectMessages()
         Dim started = Date.Now.AddSeconds(-1)
-        Using form = Open("S22", season.EnumMenuKbn.ch, "注文書一括印刷")
+        Using form = Open("S22", season.EnumMenuKbn.Tyumonsyo, "注文書一括印刷")
             Dim combo = Find(Of ComboBox)(form, "cbo_dentype")
             combo.SelectedIndex = combo.Items.IndexOf("注文書(フリーレイアウト)")
             Press(form, "cb_on")
@@ -433,7 +433,7 @@ Public Class SeasonJobsTest
         Company("S23", "998", "KOBA", "KOBB")
         Dim messages = Dialogs.CollectMessages()
         Dim pdfs As New List(Of String)
-        Using form = Open("S23", season.EnumMenuKbn.ch, "注文書一括印刷")
+        Using form = Open("S23", season.EnumMenuKbn.Tyumonsyo, "注文書一括印刷")
             WhenShown("Frm_kobetu_print", Sub(dlg)
                                               Dim grid = Find(Of DataGridView)(dlg, "dg_list")
                                               For Each row As DataGridViewRow In grid.Rows
@@ -479,7 +479,7 @@ Public Class SeasonJobsTest
         Db.Exec("INSERT INTO m_hanpu_meibo (meibo_id, meibo_name, company_cd) VALUES (924, N'S24 CLUB', 'S24')")
         Db.Exec("INSERT INTO m_hanpukai (Customer_id, meibo_id, company_cd, sort_no) VALUES (1, 924, 'S24', 1), (3, 924, 'S24', 2)")
         Dim messages = Dialogs.CollectMessages()
-        Using form = Open("S24", season.EnumMenuKbn.ch, "注文書一括印刷", etc:=True)
+        Using form = Open("S24", season.EnumMenuKbn.Tyumonsyo, "注文書一括印刷", etc:=True)
             Dim sheet = Find(Of FpSpread)(form, "fp_list").ActiveSheet
             Assert.Equal(3, sheet.RowCount)
             WhenShown("Frm_lookup_meibo", Sub(dlg) ClickCell(Find(Of FpSpread)(dlg, "fp_list"), 0, 0))
@@ -503,7 +503,7 @@ Public Class SeasonJobsTest
         Company("S25", "998", "SA25", "KA25")
         Dim messages = Dialogs.CollectMessages()
         Dim started = Date.Now.AddSeconds(-1)
-        Using form = Open("S25", season.EnumMenuKbn.cu, "お客様名簿印刷")
+        Using form = Open("S25", season.EnumMenuKbn.CustMeibo, "お客様名簿印刷")
             PrintFromPreview("Frm_Preview")
             Press(form, "cb_list_print")
         End Using
@@ -522,7 +522,7 @@ Public Class SeasonJobsTest
         Db.Exec("INSERT INTO Buy_detail (Denno, den_toroku_dt, row_no, Customer_id, company_cd) VALUES (2601, GETDATE(), 1, 2, 'S26')")
         Dim messages = Dialogs.CollectMessages()
         Dim started = Date.Now.AddSeconds(-1)
-        Using form = Open("S26", season.EnumMenuKbn.ca, "購入商品名簿印刷")
+        Using form = Open("S26", season.EnumMenuKbn.SyohinMeibo, "購入商品名簿印刷")
             PrintFromPreview("Frm_Preview")
             Press(form, "cb_print")
         End Using
@@ -537,7 +537,7 @@ Public Class SeasonJobsTest
     Public Sub ExcelToolDataIsBuiltForTheTickedCustomersOnceTheMenuSwitchesTheButton()
         Company("S27", "998", "SA27", "KA27", "MA27")
         Dim messages = Dialogs.CollectMessages()
-        Using form = Open("S27", season.EnumMenuKbn.ch, "注文書一括印刷")
+        Using form = Open("S27", season.EnumMenuKbn.Tyumonsyo, "注文書一括印刷")
             Find(Of FpSpread)(form, "fp_list").ActiveSheet.Cells(2, 3).Value = False
             Dim item = DirectCast(form.GetType().GetProperty("EXCELデータ抽出ToolStripMenuItem", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), ToolStripMenuItem)
             item.PerformClick()
@@ -554,7 +554,7 @@ Public Class SeasonJobsTest
     Public Sub HeaderMenuTicksTheShownColumnsBeforeAnyListIsSaved()
         Company("S28", "998", "SA28")
         DirectCast(GetType(season.Frm_season_print).Assembly.GetType("season.My.MySettings").GetProperty("Default").GetValue(Nothing), System.Configuration.ApplicationSettingsBase)("tagname") = ""
-        Using form = Open("S28", season.EnumMenuKbn.cu, "お客様名簿印刷")
+        Using form = Open("S28", season.EnumMenuKbn.CustMeibo, "お客様名簿印刷")
             Dim sheet = Find(Of FpSpread)(form, "fp_list").ActiveSheet
             Dim items = DirectCast(form.GetType().GetProperty("cms_header", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), ContextMenuStrip).Items.Cast(Of ToolStripMenuItem).ToArray()
             Assert.Equal(Enumerable.Range(5, 16).Select(Function(i) sheet.Columns(i).Visible).ToArray(), items.Select(Function(m) m.Checked).ToArray())
@@ -626,7 +626,7 @@ Public Class SeasonJobsTest
         Company("S32", "52", "SA32")
         Dim messages = Dialogs.CollectMessages()
         Dim label = "A4 12面(2列×6段)"
-        Using form = Open("S32", season.EnumMenuKbn.ss, "はがき・ラベル印刷")
+        Using form = Open("S32", season.EnumMenuKbn.Hagaki, "はがき・ラベル印刷")
             Dim combo = Find(Of ComboBox)(form, "cbo_dentype")
             combo.SelectedIndex = combo.Items.IndexOf(label)
             WhenShown("Frm_Preview_Free", Sub(pre)

@@ -17,7 +17,7 @@ Public Class SeasonPrintTest
         Dim form As New season.Frm_season_print
         form.SetValue(glovals)
         form.w_title = "注文書一括印刷"
-        form.MenuKbn = season.EnumMenuKbn.ch
+        form.MenuKbn = season.EnumMenuKbn.Tyumonsyo
         form.Show()
         Application.DoEvents()
         Return form
