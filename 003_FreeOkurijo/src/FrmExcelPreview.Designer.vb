@@ -177,7 +177,7 @@ Partial Class FrmExcelPreview
         Me.ViewerControl1.ShowNextButton = False
         Me.ViewerControl1.ShowPrevButton = False
         Me.ViewerControl1.ShowPrintButton = False
-        Me.ViewerControl1.ShowReportFrame = AdvanceSoftware.VBReport8.ReportFrame.Value0
+        Me.ViewerControl1.ShowReportFrame = AdvanceSoftware.VBReport8.ReportFrame.None
         Me.ViewerControl1.ShowSaveButton = False
         Me.ViewerControl1.ShowToolBar = False
         Me.ViewerControl1.ShowZoomButton = False

@@ -544,7 +544,7 @@ Public Class FrmExcelPreview
 
 
             'ドキュメント名を PrintDocument1 にする
-            If ViewerControl1.PrintOut("PrintDocument1") <> ErrorNo.Value0 Then
+            If ViewerControl1.PrintOut("PrintDocument1") <> ErrorNo.NoError Then
                 ue_print = False
             Else
                 ue_print = True

@@ -146,7 +146,7 @@ Public Class frmpreview
             ViewerControl1.Document = CellReport1.Document
 
             '印刷実行
-            If ViewerControl1.PrintOut("PrintDocument1") = ErrorNo.None Then
+            If ViewerControl1.PrintOut("PrintDocument1") = ErrorNo.NoError Then
                 ue_print = True
             Else
                 ue_print = False

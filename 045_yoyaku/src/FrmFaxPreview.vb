@@ -50,7 +50,7 @@ Public Class FrmFaxPreview
         If ViewerControl1.SetPrinter(True, ls_printer) = True Then
             '印刷部数
             ViewerControl1.Document = CellReport1.Document
-            If ViewerControl1.PrintOut("PrintDocument1") = ErrorNo.OK Then
+            If ViewerControl1.PrintOut("PrintDocument1") = ErrorNo.NoError Then
                 ib_ret = True
             Else
                 ib_ret = False
@@ -131,13 +131,13 @@ Public Class FrmFaxPreview
 
         'ファイル名を修正
         svf.AddExtension = True
-        ' The .xls extension matches the EXCEL2003 format passed to SaveAs.
+        ' The .xls extension matches the Version2003 format passed to SaveAs.
         svf.DefaultExt = "xls"
         svf.FileName = "FAX送信内容.xls"
 
         If svf.ShowDialog = Windows.Forms.DialogResult.OK Then
             '存在すればそのままで書き込む
-            ViewerControl1.SaveAs(svf.FileName, ExcelVersion.EXCEL2003)
+            ViewerControl1.SaveAs(svf.FileName, ExcelVersion.Version2003)
             Call cmn.cmnModule.sWaitTime(1000L, "保存しました")
         End If
     End Sub

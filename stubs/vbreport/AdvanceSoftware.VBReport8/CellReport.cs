@@ -9,11 +9,11 @@ using PlainReport;
 
 namespace AdvanceSoftware.VBReport8
 {
-    public enum ErrorNo { NoError = 0, None = 0, OK = 0, Value0 = 0, Error = 1 }
+    public enum ErrorNo { NoError = 0, Error = 1 }
 
-    public enum ExcelVersion { Version2003 = 0, EXCEL2003 = 0, Version2007 = 1 }
+    public enum ExcelVersion { Version2003 = 0, Version2007 = 1 }
 
-    public enum ReportFrame { None = 0, Value0 = 0, False = 0 }
+    public enum ReportFrame { None = 0 }
 
     public class ReportErrorEventArgs : EventArgs
     {
