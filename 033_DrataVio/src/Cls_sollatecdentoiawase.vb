@@ -117,24 +117,24 @@ Public Class Cls_sollatecdentoiawase
                     Return False
                 Else
                     For Each row As DataRow In dset.Tables(0).Rows
-                        If BlankCheckValue(row("wariatesu"), TypeS).ToString() = "0" Or BlankCheckValue(row("wariatesu"), TypeS).ToString() = "" Then
+                        If BlankCheckValue(row("wariatesu"), TypeS.Str).ToString() = "0" Or BlankCheckValue(row("wariatesu"), TypeS.Str).ToString() = "" Then
                             MessageBox.Show("ゆうパックプリントの独自問合せ番号が設定されていません。")
                             Return False
                         End If
-                        If BlankCheckValue(row("toiawase_s"), TypeS).ToString() = "" Then
+                        If BlankCheckValue(row("toiawase_s"), TypeS.Str).ToString() = "" Then
                             MessageBox.Show("ゆうパックプリントの独自問合せ番号が設定されていません。")
                             Return False
                         End If
-                        If BlankCheckValue(row("toiawase"), TypeS).ToString() = "" Then
+                        If BlankCheckValue(row("toiawase"), TypeS.Str).ToString() = "" Then
                             MessageBox.Show("ゆうパックプリントの次回問合せ番号が設定されていません。")
                             Return False
                         End If
-                        If BlankCheckValue(row("syubetu"), TypeS).ToString() = "99" Then
+                        If BlankCheckValue(row("syubetu"), TypeS.Str).ToString() = "99" Then
                         Else
 
                         End If
                         Dim cnt As Long = 0
-                        Dim nextstring As String = BlankCheckValue(row("toiawase"), TypeS).ToString()
+                        Dim nextstring As String = BlankCheckValue(row("toiawase"), TypeS.Str).ToString()
                         ' Only the first 11 characters are range positions; anything after them,
                         ' such as the appended check digit, is dropped before conversion. toiawase
                         ' and toiawase_e must start with digits, or Convert.ToInt64 throws out of
@@ -142,7 +142,7 @@ Public Class Cls_sollatecdentoiawase
                         If 11 <= nextstring.Length Then
                             nextstring = nextstring.Substring(0, 11)
                         End If
-                        Dim ends_ As String = BlankCheckValue(row("toiawase_e"), TypeS).ToString()
+                        Dim ends_ As String = BlankCheckValue(row("toiawase_e"), TypeS.Str).ToString()
                         If 11 <= ends_.Length Then
                             ends_ = ends_.Substring(0, 11)
                         End If
@@ -183,7 +183,7 @@ Public Class Cls_sollatecdentoiawase
             Dim dset As New DataSet
             ' Without a slip number there is no earlier print to match, so a new number is always
             ' taken.
-            If BlankCheckValue(denno, TypeS).ToString() = "" Then '伝票番号がない場合やはり新規チェックする
+            If BlankCheckValue(denno, TypeS.Str).ToString() = "" Then '伝票番号がない場合やはり新規チェックする
                 If getNewToiawase(compcd, dentype, con, tx) = False Then
                     Return False
                 End If
@@ -226,7 +226,7 @@ Public Class Cls_sollatecdentoiawase
                 Dim dr As DataRow = dset.Tables(0).Rows(CInt(loopcount - 1))
                 ' A copy with a blank Den_toiawase gets a new number. Its export columns are reset
                 ' so it is exported again.
-                If BlankCheckValue(dr("Den_toiawase"), TypeS).ToString() = "" Then
+                If BlankCheckValue(dr("Den_toiawase"), TypeS.Str).ToString() = "" Then
                     If getNewToiawase(compcd, dentype, con, tx) = False Then
                         Return False
                     End If
@@ -236,7 +236,7 @@ Public Class Cls_sollatecdentoiawase
                     mySTR = mySTR + "Print_status.Denno = '" & Replace(denno, "'", "''") & "' and " & vbCrLf
                     mySTR = mySTR + "Print_status.den_toroku_dt = '" & Convert.ToDateTime(dendt).ToString("yyyy/MM/dd") & "' and " & vbCrLf
                     mySTR = mySTR + "Print_status.row_no = '" & Replace(rowno, "'", "''") & "' and " & vbCrLf
-                    mySTR = mySTR + "Print_status.Kanri_no = " & BlankCheckValue(dr("Kanri_no"), TypeS).ToString()
+                    mySTR = mySTR + "Print_status.Kanri_no = " & BlankCheckValue(dr("Kanri_no"), TypeS.Str).ToString()
                     ' This update runs on the same con and tx as the Print_status lookup and the
                     ' number issue.
                     If MySqlSelectTransaction(mySTR, dset, con, tx, True) = False Then
@@ -244,21 +244,21 @@ Public Class Cls_sollatecdentoiawase
                     End If
 
                 Else
-                    If BlankCheckValue(dr("hasou_dt"), TypeS).ToString() = "" Then
+                    If BlankCheckValue(dr("hasou_dt"), TypeS.Str).ToString() = "" Then
                         ' export_flg is '0' here, with NULL mapped to '0' by the query. The
                         ' previous number is reused as is, so the user is warned about duplicates.
                         ' getNewToiawase is not called, so the stored toiawase does not advance;
                         ' only print_dt is refreshed.
                         If dr("export_flg") = "0" Then
                             MessageBox.Show("再発行となります。問合せ番号の重複に注意してください。" & vbCrLf & "もし、再発行でない場合は新しい注文書を登録してください。", "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                            Den_toiawase_ = BlankCheckValue(dr("Den_toiawase"), TypeS).ToString()
+                            Den_toiawase_ = BlankCheckValue(dr("Den_toiawase"), TypeS.Str).ToString()
                             'DBデータを更新する
                             mySTR = "UPDATE Print_status SET export_yoteidt = null, export_flg = 0, export_dt = null, print_dt = '" & Date.Now.ToString("yyyy/MM/dd HH:mm:ss.fff") & "'"
                             mySTR = mySTR + " WHERE Print_status.company_cd = '" & Replace(compcd, "'", "''") & "' and " & vbCrLf
                             mySTR = mySTR + "Print_status.Denno = '" & Replace(denno, "'", "''") & "' and " & vbCrLf
                             mySTR = mySTR + "Print_status.den_toroku_dt = '" & Convert.ToDateTime(dendt).ToString("yyyy/MM/dd") & "' and " & vbCrLf
                             mySTR = mySTR + "Print_status.row_no = '" & Replace(rowno, "'", "''") & "' and " & vbCrLf
-                            mySTR = mySTR + "Print_status.Kanri_no = " & BlankCheckValue(dr("Kanri_no"), TypeS).ToString()
+                            mySTR = mySTR + "Print_status.Kanri_no = " & BlankCheckValue(dr("Kanri_no"), TypeS.Str).ToString()
                             If MySqlSelectTransaction(mySTR, dset, con, tx, True) = False Then
                                 Return False
                             End If
@@ -279,7 +279,7 @@ Public Class Cls_sollatecdentoiawase
                             mySTR = mySTR + "Print_status.Denno = '" & Replace(denno, "'", "''") & "' and " & vbCrLf
                             mySTR = mySTR + "Print_status.den_toroku_dt = '" & Convert.ToDateTime(dendt).ToString("yyyy/MM/dd") & "' and " & vbCrLf
                             mySTR = mySTR + "Print_status.row_no = '" & Replace(rowno, "'", "''") & "' and " & vbCrLf
-                            mySTR = mySTR + "Print_status.Kanri_no = " & BlankCheckValue(dr("Kanri_no"), TypeS).ToString()
+                            mySTR = mySTR + "Print_status.Kanri_no = " & BlankCheckValue(dr("Kanri_no"), TypeS.Str).ToString()
                             If MySqlSelectTransaction(mySTR, dset, con, tx, True) = False Then
                                 Return False
                             End If
@@ -298,7 +298,7 @@ Public Class Cls_sollatecdentoiawase
                         mySTR = mySTR + "Print_status.Denno = '" & Replace(denno, "'", "''") & "' and " & vbCrLf
                         mySTR = mySTR + "Print_status.den_toroku_dt = '" & Convert.ToDateTime(dendt).ToString("yyyy/MM/dd") & "' and " & vbCrLf
                         mySTR = mySTR + "Print_status.row_no = '" & Replace(rowno, "'", "''") & "' and " & vbCrLf
-                        mySTR = mySTR + "Print_status.Kanri_no = " & BlankCheckValue(dr("Kanri_no"), TypeS).ToString()
+                        mySTR = mySTR + "Print_status.Kanri_no = " & BlankCheckValue(dr("Kanri_no"), TypeS.Str).ToString()
                         If MySqlSelectTransaction(mySTR, dset, con, tx, True) = False Then
                             Return False
                         End If
@@ -400,17 +400,17 @@ Public Class Cls_sollatecdentoiawase
 
                     ' A wariatesu of 0 or blank, a blank toiawase_s or a blank toiawase stops
                     ' issuing with a message. Nothing has been written at that point.
-                    If BlankCheckValue(row("wariatesu"), TypeS).ToString() = "0" Or BlankCheckValue(row("wariatesu"), TypeS).ToString() = "" Then
+                    If BlankCheckValue(row("wariatesu"), TypeS.Str).ToString() = "0" Or BlankCheckValue(row("wariatesu"), TypeS.Str).ToString() = "" Then
 
                         MessageBox.Show("独自問合せ番号が設定されていません。")
                         Return False
                     End If
-                    If BlankCheckValue(row("toiawase_s"), TypeS).ToString() = "" Then
+                    If BlankCheckValue(row("toiawase_s"), TypeS.Str).ToString() = "" Then
 
                         MessageBox.Show("独自問合せ番号が設定されていません。")
                         Return False
                     End If
-                    If BlankCheckValue(row("toiawase"), TypeS).ToString() = "" Then
+                    If BlankCheckValue(row("toiawase"), TypeS.Str).ToString() = "" Then
 
                         MessageBox.Show("次回問合せ番号が設定されていません。")
                         Return False
@@ -420,7 +420,7 @@ Public Class Cls_sollatecdentoiawase
                     ' written back below is its successor. Den_toiawase_ keeps this value even
                     ' when the method later returns False. With several matching rows it ends up
                     ' holding the last row's value.
-                    Den_toiawase_ = BlankCheckValue(row("toiawase"), TypeS).ToString()
+                    Den_toiawase_ = BlankCheckValue(row("toiawase"), TypeS.Str).ToString()
                     Dim toiawasestr As String = ""
                     If 11 <= Den_toiawase_.Length Then
                         toiawasestr = Den_toiawase_.Substring(0, 11)
@@ -439,9 +439,9 @@ Public Class Cls_sollatecdentoiawase
                     Dim toiawase_e As Long
                     ' If toiawase_e is shorter than 11 characters, toiawase_e stays 0. Every
                     ' successor is then greater, so the used-up path is taken.
-                    If 11 <= BlankCheckValue(row("toiawase_e"), TypeS).ToString().Length Then
+                    If 11 <= BlankCheckValue(row("toiawase_e"), TypeS.Str).ToString().Length Then
                         Try
-                            toiawase_e = CLng(BlankCheckValue(row("toiawase_e"), TypeS).ToString().Substring(0, 11))
+                            toiawase_e = CLng(BlankCheckValue(row("toiawase_e"), TypeS.Str).ToString().Substring(0, 11))
                         Catch ex As Exception
                             Return False
                         End Try
@@ -467,7 +467,7 @@ Public Class Cls_sollatecdentoiawase
                                 ' the old primary values move into the *1 columns, so the spent
                                 ' range stays on record as the new backup. toiawase is pointed at
                                 ' the start of the new range.
-                                If BlankCheckValue(row("toiawase_s1"), TypeS).ToString() <> "" Then
+                                If BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString() <> "" Then
                                     Dim str() As String = {"", "", "", "", "", "", "", "", "", "", ""}
                                     Dim str2() As String = {"", "", "", "", "", "", "", "", "", "", ""}
                                     mySTR = " Update m_ctrl_toiawase Set "
@@ -481,21 +481,21 @@ Public Class Cls_sollatecdentoiawase
                                     mySTR = mySTR + " wariatesu1 = ? "
                                     mySTR = mySTR + " Where company_cd = ? and gyosya_cd = ? and syubetu = ?"
                                     str(0) = "@toiawase"
-                                    str2(0) = BlankCheckValue(row("toiawase_s1"), TypeS).ToString()
+                                    str2(0) = BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString()
                                     str(1) = "@koshin_dt"
                                     str2(1) = Date.Now.ToString("yyyy/MM/dd HH:mm:ss")
                                     str(2) = "@toiawase_s"
-                                    str2(2) = BlankCheckValue(row("toiawase_s1"), TypeS).ToString()
+                                    str2(2) = BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString()
                                     str(3) = "@toiawase_e"
-                                    str2(3) = BlankCheckValue(row("toiawase_e1"), TypeS).ToString()
+                                    str2(3) = BlankCheckValue(row("toiawase_e1"), TypeS.Str).ToString()
                                     str(4) = "@wariatesu"
-                                    str2(4) = BlankCheckValue(row("wariatesu1"), TypeS).ToString()
+                                    str2(4) = BlankCheckValue(row("wariatesu1"), TypeS.Str).ToString()
                                     str(5) = "@toiawase_s1"
-                                    str2(5) = BlankCheckValue(row("toiawase_s"), TypeS).ToString()
+                                    str2(5) = BlankCheckValue(row("toiawase_s"), TypeS.Str).ToString()
                                     str(6) = "@toiawase_e1"
-                                    str2(6) = BlankCheckValue(row("toiawase_e"), TypeS).ToString()
+                                    str2(6) = BlankCheckValue(row("toiawase_e"), TypeS.Str).ToString()
                                     str(7) = "@wariatesu1"
-                                    str2(7) = BlankCheckValue(row("wariatesu"), TypeS).ToString()
+                                    str2(7) = BlankCheckValue(row("wariatesu"), TypeS.Str).ToString()
                                     str(8) = "@company_cd"
                                     str2(8) = compcd
                                     str(9) = "@gyosya_cd"
@@ -509,14 +509,14 @@ Public Class Cls_sollatecdentoiawase
                                     ' no check digit recomputed. nextUpdate then writes it to
                                     ' toiawase again, so the number issued now is still the last
                                     ' one of the old range.
-                                    toiawasestr = BlankCheckValue(row("toiawase_s1"), TypeS).ToString()
+                                    toiawasestr = BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString()
                                 Else
                                     ' Without a backup range, Yes restarts numbering from
                                     ' toiawase_s, so numbers from the start of the range are
                                     ' handed out again. No returns False before nextUpdate, and
                                     ' toiawase stays unchanged.
                                     If MessageBox.Show("問合せ番号が終了番号に達しました。" & vbCrLf & "開始番号の伝票は３か月前に発送完了していますか？", "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
-                                        toiawasestr = BlankCheckValue(row("toiawase_s"), TypeS).ToString()
+                                        toiawasestr = BlankCheckValue(row("toiawase_s"), TypeS.Str).ToString()
                                     Else
                                         Return False
                                     End If
@@ -524,7 +524,7 @@ Public Class Cls_sollatecdentoiawase
                             End If
                         Case "148", "149", "150", "152", "154", "239", "240", "250", "251", "252", "253" '商品券宅配サービス(ヤマトB2)
                             If toiawase_s_int > toiawase_e Then
-                                If BlankCheckValue(row("toiawase_s1"), TypeS).ToString() <> "" Then
+                                If BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString() <> "" Then
                                     Dim str() As String = {"", "", "", "", "", "", "", "", "", "", ""}
                                     Dim str2() As String = {"", "", "", "", "", "", "", "", "", "", ""}
                                     mySTR = " Update m_ctrl_toiawase Set "
@@ -538,21 +538,21 @@ Public Class Cls_sollatecdentoiawase
                                     mySTR = mySTR + " wariatesu1 = ? "
                                     mySTR = mySTR + " Where company_cd = ? and gyosya_cd = ? and syubetu = ?"
                                     str(0) = "@toiawase"
-                                    str2(0) = BlankCheckValue(row("toiawase_s1"), TypeS).ToString()
+                                    str2(0) = BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString()
                                     str(1) = "@koshin_dt"
                                     str2(1) = Date.Now.ToString("yyyy/MM/dd HH:mm:ss")
                                     str(2) = "@toiawase_s"
-                                    str2(2) = BlankCheckValue(row("toiawase_s1"), TypeS).ToString()
+                                    str2(2) = BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString()
                                     str(3) = "@toiawase_e"
-                                    str2(3) = BlankCheckValue(row("toiawase_e1"), TypeS).ToString()
+                                    str2(3) = BlankCheckValue(row("toiawase_e1"), TypeS.Str).ToString()
                                     str(4) = "@wariatesu"
-                                    str2(4) = BlankCheckValue(row("wariatesu1"), TypeS).ToString()
+                                    str2(4) = BlankCheckValue(row("wariatesu1"), TypeS.Str).ToString()
                                     str(5) = "@toiawase_s1"
-                                    str2(5) = BlankCheckValue(row("toiawase_s"), TypeS).ToString()
+                                    str2(5) = BlankCheckValue(row("toiawase_s"), TypeS.Str).ToString()
                                     str(6) = "@toiawase_e1"
-                                    str2(6) = BlankCheckValue(row("toiawase_e"), TypeS).ToString()
+                                    str2(6) = BlankCheckValue(row("toiawase_e"), TypeS.Str).ToString()
                                     str(7) = "@wariatesu1"
-                                    str2(7) = BlankCheckValue(row("wariatesu"), TypeS).ToString()
+                                    str2(7) = BlankCheckValue(row("wariatesu"), TypeS.Str).ToString()
                                     str(8) = "@company_cd"
                                     str2(8) = compcd
                                     str(9) = "@gyosya_cd"
@@ -562,10 +562,10 @@ Public Class Cls_sollatecdentoiawase
                                     If ParmExecute(mySTR, str, str2, True) = False Then
                                         Return False
                                     End If
-                                    toiawasestr = BlankCheckValue(row("toiawase_s1"), TypeS).ToString()
+                                    toiawasestr = BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString()
                                 Else
                                     If MessageBox.Show("問合せ番号が終了番号に達しました。" & vbCrLf & "開始番号の伝票は３か月前に発送完了していますか？", "ヤマト確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
-                                        toiawasestr = BlankCheckValue(row("toiawase_s"), TypeS).ToString()
+                                        toiawasestr = BlankCheckValue(row("toiawase_s"), TypeS.Str).ToString()
                                     Else
                                         Return False
                                     End If
@@ -574,7 +574,7 @@ Public Class Cls_sollatecdentoiawase
 
                         Case "241", "242", "243", "244"
                             If toiawase_s_int > toiawase_e Then
-                                If BlankCheckValue(row("toiawase_s1"), TypeS).ToString() <> "" Then
+                                If BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString() <> "" Then
                                     Dim str() As String = {"", "", "", "", "", "", "", "", "", "", ""}
                                     Dim str2() As String = {"", "", "", "", "", "", "", "", "", "", ""}
                                     mySTR = " Update m_ctrl_toiawase Set "
@@ -588,21 +588,21 @@ Public Class Cls_sollatecdentoiawase
                                     mySTR = mySTR + " wariatesu1 = ? "
                                     mySTR = mySTR + " Where company_cd = ? and gyosya_cd = ? and syubetu = ?"
                                     str(0) = "@toiawase"
-                                    str2(0) = BlankCheckValue(row("toiawase_s1"), TypeS).ToString()
+                                    str2(0) = BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString()
                                     str(1) = "@koshin_dt"
                                     str2(1) = Date.Now.ToString("yyyy/MM/dd HH:mm:ss")
                                     str(2) = "@toiawase_s"
-                                    str2(2) = BlankCheckValue(row("toiawase_s1"), TypeS).ToString()
+                                    str2(2) = BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString()
                                     str(3) = "@toiawase_e"
-                                    str2(3) = BlankCheckValue(row("toiawase_e1"), TypeS).ToString()
+                                    str2(3) = BlankCheckValue(row("toiawase_e1"), TypeS.Str).ToString()
                                     str(4) = "@wariatesu"
-                                    str2(4) = BlankCheckValue(row("wariatesu1"), TypeS).ToString()
+                                    str2(4) = BlankCheckValue(row("wariatesu1"), TypeS.Str).ToString()
                                     str(5) = "@toiawase_s1"
-                                    str2(5) = BlankCheckValue(row("toiawase_s"), TypeS).ToString()
+                                    str2(5) = BlankCheckValue(row("toiawase_s"), TypeS.Str).ToString()
                                     str(6) = "@toiawase_e1"
-                                    str2(6) = BlankCheckValue(row("toiawase_e"), TypeS).ToString()
+                                    str2(6) = BlankCheckValue(row("toiawase_e"), TypeS.Str).ToString()
                                     str(7) = "@wariatesu1"
-                                    str2(7) = BlankCheckValue(row("wariatesu"), TypeS).ToString()
+                                    str2(7) = BlankCheckValue(row("wariatesu"), TypeS.Str).ToString()
                                     str(8) = "@company_cd"
                                     str2(8) = compcd
                                     str(9) = "@gyosya_cd"
@@ -612,10 +612,10 @@ Public Class Cls_sollatecdentoiawase
                                     If ParmExecute(mySTR, str, str2, True) = False Then
                                         Return False
                                     End If
-                                    toiawasestr = BlankCheckValue(row("toiawase_s1"), TypeS).ToString()
+                                    toiawasestr = BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString()
                                 Else
                                     If MessageBox.Show("問合せ番号が終了番号に達しました。" & vbCrLf & "開始番号の伝票は３か月前に発送完了していますか？", "ヤマト確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
-                                        toiawasestr = BlankCheckValue(row("toiawase_s"), TypeS).ToString()
+                                        toiawasestr = BlankCheckValue(row("toiawase_s"), TypeS.Str).ToString()
                                     Else
                                         Return False
                                     End If
@@ -623,7 +623,7 @@ Public Class Cls_sollatecdentoiawase
                             End If
                         Case "146", "147", "158", "159", "160", "161", "162", "163", "165", "166"
                             If toiawase_s_int > toiawase_e Then
-                                If BlankCheckValue(row("toiawase_s1"), TypeS).ToString() <> "" Then
+                                If BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString() <> "" Then
                                     Dim str() As String = {"", "", "", "", "", "", "", "", "", "", ""}
                                     Dim str2() As String = {"", "", "", "", "", "", "", "", "", "", ""}
                                     mySTR = " Update m_ctrl_toiawase Set "
@@ -637,21 +637,21 @@ Public Class Cls_sollatecdentoiawase
                                     mySTR = mySTR + " wariatesu1 = ? "
                                     mySTR = mySTR + " Where company_cd = ? and gyosya_cd = ? and syubetu = ?"
                                     str(0) = "@toiawase"
-                                    str2(0) = BlankCheckValue(row("toiawase_s1"), TypeS).ToString()
+                                    str2(0) = BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString()
                                     str(1) = "@koshin_dt"
                                     str2(1) = Date.Now.ToString("yyyy/MM/dd HH:mm:ss")
                                     str(2) = "@toiawase_s"
-                                    str2(2) = BlankCheckValue(row("toiawase_s1"), TypeS).ToString()
+                                    str2(2) = BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString()
                                     str(3) = "@toiawase_e"
-                                    str2(3) = BlankCheckValue(row("toiawase_e1"), TypeS).ToString()
+                                    str2(3) = BlankCheckValue(row("toiawase_e1"), TypeS.Str).ToString()
                                     str(4) = "@wariatesu"
-                                    str2(4) = BlankCheckValue(row("wariatesu1"), TypeS).ToString()
+                                    str2(4) = BlankCheckValue(row("wariatesu1"), TypeS.Str).ToString()
                                     str(5) = "@toiawase_s1"
-                                    str2(5) = BlankCheckValue(row("toiawase_s"), TypeS).ToString()
+                                    str2(5) = BlankCheckValue(row("toiawase_s"), TypeS.Str).ToString()
                                     str(6) = "@toiawase_e1"
-                                    str2(6) = BlankCheckValue(row("toiawase_e"), TypeS).ToString()
+                                    str2(6) = BlankCheckValue(row("toiawase_e"), TypeS.Str).ToString()
                                     str(7) = "@wariatesu1"
-                                    str2(7) = BlankCheckValue(row("wariatesu"), TypeS).ToString()
+                                    str2(7) = BlankCheckValue(row("wariatesu"), TypeS.Str).ToString()
                                     str(8) = "@company_cd"
                                     str2(8) = compcd
                                     str(9) = "@gyosya_cd"
@@ -661,10 +661,10 @@ Public Class Cls_sollatecdentoiawase
                                     If ParmExecute(mySTR, str, str2, True) = False Then
                                         Return False
                                     End If
-                                    toiawasestr = BlankCheckValue(row("toiawase_s1"), TypeS).ToString()
+                                    toiawasestr = BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString()
                                 Else
                                     If MessageBox.Show("問合せ番号が終了番号に達しました。" & vbCrLf & "開始番号の伝票は３か月前に発送完了していますか？", "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
-                                        toiawasestr = BlankCheckValue(row("toiawase_s"), TypeS).ToString()
+                                        toiawasestr = BlankCheckValue(row("toiawase_s"), TypeS.Str).ToString()
                                     Else
                                         Return False
                                     End If
@@ -672,7 +672,7 @@ Public Class Cls_sollatecdentoiawase
                             End If
                         Case "164"
                             If toiawase_s_int > toiawase_e Then
-                                If BlankCheckValue(row("toiawase_s1"), TypeS).ToString() <> "" Then
+                                If BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString() <> "" Then
                                     Dim str() As String = {"", "", "", "", "", "", "", "", "", "", ""}
                                     Dim str2() As String = {"", "", "", "", "", "", "", "", "", "", ""}
                                     mySTR = " Update m_ctrl_toiawase Set "
@@ -686,21 +686,21 @@ Public Class Cls_sollatecdentoiawase
                                     mySTR = mySTR + " wariatesu1 = ? "
                                     mySTR = mySTR + " Where company_cd = ? and gyosya_cd = ? and syubetu = ?"
                                     str(0) = "@toiawase"
-                                    str2(0) = BlankCheckValue(row("toiawase_s1"), TypeS).ToString()
+                                    str2(0) = BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString()
                                     str(1) = "@koshin_dt"
                                     str2(1) = Date.Now.ToString("yyyy/MM/dd HH:mm:ss")
                                     str(2) = "@toiawase_s"
-                                    str2(2) = BlankCheckValue(row("toiawase_s1"), TypeS).ToString()
+                                    str2(2) = BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString()
                                     str(3) = "@toiawase_e"
-                                    str2(3) = BlankCheckValue(row("toiawase_e1"), TypeS).ToString()
+                                    str2(3) = BlankCheckValue(row("toiawase_e1"), TypeS.Str).ToString()
                                     str(4) = "@wariatesu"
-                                    str2(4) = BlankCheckValue(row("wariatesu1"), TypeS).ToString()
+                                    str2(4) = BlankCheckValue(row("wariatesu1"), TypeS.Str).ToString()
                                     str(5) = "@toiawase_s1"
-                                    str2(5) = BlankCheckValue(row("toiawase_s"), TypeS).ToString()
+                                    str2(5) = BlankCheckValue(row("toiawase_s"), TypeS.Str).ToString()
                                     str(6) = "@toiawase_e1"
-                                    str2(6) = BlankCheckValue(row("toiawase_e"), TypeS).ToString()
+                                    str2(6) = BlankCheckValue(row("toiawase_e"), TypeS.Str).ToString()
                                     str(7) = "@wariatesu1"
-                                    str2(7) = BlankCheckValue(row("wariatesu"), TypeS).ToString()
+                                    str2(7) = BlankCheckValue(row("wariatesu"), TypeS.Str).ToString()
                                     str(8) = "@company_cd"
                                     str2(8) = compcd
                                     str(9) = "@gyosya_cd"
@@ -710,10 +710,10 @@ Public Class Cls_sollatecdentoiawase
                                     If ParmExecute(mySTR, str, str2, True) = False Then
                                         Return False
                                     End If
-                                    toiawasestr = BlankCheckValue(row("toiawase_s1"), TypeS).ToString()
+                                    toiawasestr = BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString()
                                 Else
                                     If MessageBox.Show("問合せ番号が終了番号に達しました。" & vbCrLf & "開始番号の伝票は３か月前に発送完了していますか？", "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
-                                        toiawasestr = BlankCheckValue(row("toiawase_s"), TypeS).ToString()
+                                        toiawasestr = BlankCheckValue(row("toiawase_s"), TypeS.Str).ToString()
                                     Else
                                         Return False
                                     End If
@@ -722,7 +722,7 @@ Public Class Cls_sollatecdentoiawase
 
                         Case "245", "246" 'ヤマトB2
                             If toiawase_s_int > toiawase_e Then
-                                If BlankCheckValue(row("toiawase_s1"), TypeS).ToString() <> "" Then
+                                If BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString() <> "" Then
                                     Dim str() As String = {"", "", "", "", "", "", "", "", "", "", ""}
                                     Dim str2() As String = {"", "", "", "", "", "", "", "", "", "", ""}
                                     mySTR = " Update m_ctrl_toiawase Set "
@@ -736,21 +736,21 @@ Public Class Cls_sollatecdentoiawase
                                     mySTR = mySTR + " wariatesu1 = ? "
                                     mySTR = mySTR + " Where company_cd = ? and gyosya_cd = ? and syubetu = ?"
                                     str(0) = "@toiawase"
-                                    str2(0) = BlankCheckValue(row("toiawase_s1"), TypeS).ToString()
+                                    str2(0) = BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString()
                                     str(1) = "@koshin_dt"
                                     str2(1) = Date.Now.ToString("yyyy/MM/dd HH:mm:ss")
                                     str(2) = "@toiawase_s"
-                                    str2(2) = BlankCheckValue(row("toiawase_s1"), TypeS).ToString()
+                                    str2(2) = BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString()
                                     str(3) = "@toiawase_e"
-                                    str2(3) = BlankCheckValue(row("toiawase_e1"), TypeS).ToString()
+                                    str2(3) = BlankCheckValue(row("toiawase_e1"), TypeS.Str).ToString()
                                     str(4) = "@wariatesu"
-                                    str2(4) = BlankCheckValue(row("wariatesu1"), TypeS).ToString()
+                                    str2(4) = BlankCheckValue(row("wariatesu1"), TypeS.Str).ToString()
                                     str(5) = "@toiawase_s1"
-                                    str2(5) = BlankCheckValue(row("toiawase_s"), TypeS).ToString()
+                                    str2(5) = BlankCheckValue(row("toiawase_s"), TypeS.Str).ToString()
                                     str(6) = "@toiawase_e1"
-                                    str2(6) = BlankCheckValue(row("toiawase_e"), TypeS).ToString()
+                                    str2(6) = BlankCheckValue(row("toiawase_e"), TypeS.Str).ToString()
                                     str(7) = "@wariatesu1"
-                                    str2(7) = BlankCheckValue(row("wariatesu"), TypeS).ToString()
+                                    str2(7) = BlankCheckValue(row("wariatesu"), TypeS.Str).ToString()
                                     str(8) = "@company_cd"
                                     str2(8) = compcd
                                     str(9) = "@gyosya_cd"
@@ -760,11 +760,11 @@ Public Class Cls_sollatecdentoiawase
                                     If ParmExecute(mySTR, str, str2, True) = False Then
                                         Return False
                                     End If
-                                    toiawasestr = BlankCheckValue(row("toiawase_s1"), TypeS).ToString()
+                                    toiawasestr = BlankCheckValue(row("toiawase_s1"), TypeS.Str).ToString()
                                 Else
 
                                     If MessageBox.Show("問合せ番号が終了番号に達しました。" & vbCrLf & "開始番号の伝票は３か月前に発送完了していますか？", "ヤマト確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
-                                        toiawasestr = BlankCheckValue(row("toiawase_s"), TypeS).ToString()
+                                        toiawasestr = BlankCheckValue(row("toiawase_s"), TypeS.Str).ToString()
                                     Else
                                         Return False
                                     End If

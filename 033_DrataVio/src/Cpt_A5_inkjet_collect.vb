@@ -262,18 +262,18 @@ Public Class Cpt_A5_inkjet_collect
                     ' order prtno, x, y, x1, y1, wid, heig, syurui, moji, mojisize, which
                     ' pd_PrintPage reads by position.
                     For Each tempdr In tempds.Tables(0).Rows
-                        If BlankCheckValue(tempdr.Item("prtno"), TypeS).ToString = "154" Then
+                        If BlankCheckValue(tempdr.Item("prtno"), TypeS.Str).ToString = "154" Then
                             Dim temp1 As String() = CType(Array.CreateInstance(GetType(String), 10), String())
-                            temp1(0) = BlankCheckValue(tempdr.Item("prtno"), TypeS).ToString
-                            temp1(1) = BlankCheckValue(tempdr.Item("x"), TypeS).ToString
-                            temp1(2) = BlankCheckValue(tempdr.Item("y"), TypeS).ToString
-                            temp1(3) = BlankCheckValue(tempdr.Item("x1"), TypeS).ToString
-                            temp1(4) = BlankCheckValue(tempdr.Item("y1"), TypeS).ToString
-                            temp1(5) = BlankCheckValue(tempdr.Item("wid"), TypeS).ToString
-                            temp1(6) = BlankCheckValue(tempdr.Item("heig"), TypeS).ToString
-                            temp1(7) = BlankCheckValue(tempdr.Item("syurui"), TypeS).ToString
-                            temp1(8) = BlankCheckValue(tempdr.Item("moji"), TypeS).ToString
-                            temp1(9) = BlankCheckValue(tempdr.Item("mojisize"), TypeS).ToString
+                            temp1(0) = BlankCheckValue(tempdr.Item("prtno"), TypeS.Str).ToString
+                            temp1(1) = BlankCheckValue(tempdr.Item("x"), TypeS.Str).ToString
+                            temp1(2) = BlankCheckValue(tempdr.Item("y"), TypeS.Str).ToString
+                            temp1(3) = BlankCheckValue(tempdr.Item("x1"), TypeS.Str).ToString
+                            temp1(4) = BlankCheckValue(tempdr.Item("y1"), TypeS.Str).ToString
+                            temp1(5) = BlankCheckValue(tempdr.Item("wid"), TypeS.Str).ToString
+                            temp1(6) = BlankCheckValue(tempdr.Item("heig"), TypeS.Str).ToString
+                            temp1(7) = BlankCheckValue(tempdr.Item("syurui"), TypeS.Str).ToString
+                            temp1(8) = BlankCheckValue(tempdr.Item("moji"), TypeS.Str).ToString
+                            temp1(9) = BlankCheckValue(tempdr.Item("mojisize"), TypeS.Str).ToString
                             fixprintdata.Add(temp1)
 
                         End If
@@ -290,18 +290,18 @@ Public Class Cpt_A5_inkjet_collect
                     tempds.ReadXml(My.Application.Info.DirectoryPath & "\" & "fixb2print.xml")
                     If tempds.Tables.Count > 0 Then
                         For Each tempdr In tempds.Tables(0).Rows
-                            If BlankCheckValue(tempdr.Item("prtno"), TypeS).ToString = "154" Then
+                            If BlankCheckValue(tempdr.Item("prtno"), TypeS.Str).ToString = "154" Then
                                 Dim temp1 As String() = CType(Array.CreateInstance(GetType(String), 10), String())
-                                temp1(0) = BlankCheckValue(tempdr.Item("prtno"), TypeS).ToString
-                                temp1(1) = BlankCheckValue(tempdr.Item("x"), TypeS).ToString
-                                temp1(2) = BlankCheckValue(tempdr.Item("y"), TypeS).ToString
-                                temp1(3) = BlankCheckValue(tempdr.Item("x1"), TypeS).ToString
-                                temp1(4) = BlankCheckValue(tempdr.Item("y1"), TypeS).ToString
-                                temp1(5) = BlankCheckValue(tempdr.Item("wid"), TypeS).ToString
-                                temp1(6) = BlankCheckValue(tempdr.Item("heig"), TypeS).ToString
-                                temp1(7) = BlankCheckValue(tempdr.Item("syurui"), TypeS).ToString
-                                temp1(8) = BlankCheckValue(tempdr.Item("moji"), TypeS).ToString
-                                temp1(9) = BlankCheckValue(tempdr.Item("mojisize"), TypeS).ToString
+                                temp1(0) = BlankCheckValue(tempdr.Item("prtno"), TypeS.Str).ToString
+                                temp1(1) = BlankCheckValue(tempdr.Item("x"), TypeS.Str).ToString
+                                temp1(2) = BlankCheckValue(tempdr.Item("y"), TypeS.Str).ToString
+                                temp1(3) = BlankCheckValue(tempdr.Item("x1"), TypeS.Str).ToString
+                                temp1(4) = BlankCheckValue(tempdr.Item("y1"), TypeS.Str).ToString
+                                temp1(5) = BlankCheckValue(tempdr.Item("wid"), TypeS.Str).ToString
+                                temp1(6) = BlankCheckValue(tempdr.Item("heig"), TypeS.Str).ToString
+                                temp1(7) = BlankCheckValue(tempdr.Item("syurui"), TypeS.Str).ToString
+                                temp1(8) = BlankCheckValue(tempdr.Item("moji"), TypeS.Str).ToString
+                                temp1(9) = BlankCheckValue(tempdr.Item("mojisize"), TypeS.Str).ToString
                                 fixprintdata.Add(temp1)
 
                             End If
@@ -416,7 +416,7 @@ Public Class Cpt_A5_inkjet_collect
 
             e.Graphics.DrawImage(My.Resources.FrameIrainushiHikaeInkJet, Me.leftmargin + (Ax * 10) + 5.05D, Me.topmargin + (Ay * 10) - 4 + 95, 99.5F, 53)
 
-            If BlankCheckValue(ds_row.Item("siwake_cd").ToString(), TypeS) = "" Then
+            If BlankCheckValue(ds_row.Item("siwake_cd").ToString(), TypeS.Str) = "" Then
                 tmp1 = ""
             Else
                 ' siwake_cd must have at least seven characters. Substring(1, 6) drops the first
@@ -454,34 +454,34 @@ Public Class Cpt_A5_inkjet_collect
                 drawdata.line(Ax + 5.1, Ay + 0.9, Ax + 4.2 + 4.7, Ay + 0.9, 0.5)
             End If
             tmp1 = ""
-            drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("todoke_tel"), TypeS), Ax + 1.6, Ay + 1.15, 9.5, 3.5, 0.5)
-            drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("todoke_tel"), TypeS), Ax + 1.6, Ay + 1.5 + 7.9, 9.5, 3.5, 0.5)
-            drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("todoke_tel"), TypeS), Ax + 1.7 + 10, Ay + 1.7 + 7.9, 9.5, 3.5, 0.3)
-            If BlankCheckValue(ds_row.Item("todoke_zip"), TypeS) = "" Then
+            drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("todoke_tel"), TypeS.Str), Ax + 1.6, Ay + 1.15, 9.5, 3.5, 0.5)
+            drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("todoke_tel"), TypeS.Str), Ax + 1.6, Ay + 1.5 + 7.9, 9.5, 3.5, 0.5)
+            drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("todoke_tel"), TypeS.Str), Ax + 1.7 + 10, Ay + 1.7 + 7.9, 9.5, 3.5, 0.3)
+            If BlankCheckValue(ds_row.Item("todoke_zip"), TypeS.Str) = "" Then
                 tmp1 = ""
             Else
                 ' The zip is shown as "〒" + first three characters + "-" + the rest, e.g.
                 ' "1234567" becomes "〒123-4567". Mid does not throw on short values, so a
                 ' three-character zip ends with a bare "-".
-                tmp1 = "〒" + Mid(BlankCheckValue(ds_row.Item("todoke_zip"), TypeS), 1, 3) + "-" + Mid(BlankCheckValue(ds_row.Item("todoke_zip"), TypeS), 4)
+                tmp1 = "〒" + Mid(BlankCheckValue(ds_row.Item("todoke_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(ds_row.Item("todoke_zip"), TypeS.Str), 4)
             End If
             drawdata.stringLT(tmp1, Ax + 4.8, Ay + 1.15, 9.5, 2, 0.5)
             drawdata.stringLT(tmp1, Ax + 4.6, Ay + 1.5 + 7.9, 9.5, 2, 0.3)
             drawdata.stringLT(tmp1, Ax + 4.7 + 10, Ay + 1.7 + 7.9, 9.5, 2, 0.3)
-            tmp1 = BlankCheckValue(ds_row.Item("todoke_add1"), TypeS) + vbCrLf + BlankCheckValue(ds_row.Item("todoke_add2"), TypeS)
+            tmp1 = BlankCheckValue(ds_row.Item("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(ds_row.Item("todoke_add2"), TypeS.Str)
 
             drawdata.stringLT(tmp1, Ax + 1.6, Ay + 1.6, 12, 5.2, 1.0)
             drawdata.stringLT(tmp1, Ax + 1.6, Ay + 1.9 + 7.9, 12, 5.5, 0.8)
 
-            drawdata.stringLT(tmp1 + vbCrLf + BlankCheckValue(ds_row.Item("todoke_name2"), TypeS), Ax + 1.7 + 10, Ay + 1.9 + 7.95, 12, 4.5, 1.2)
+            drawdata.stringLT(tmp1 + vbCrLf + BlankCheckValue(ds_row.Item("todoke_name2"), TypeS.Str), Ax + 1.7 + 10, Ay + 1.9 + 7.95, 12, 4.5, 1.2)
 
-            tmp1 = BlankCheckValue(ds_row.Item("todoke_name2"), TypeS)
+            tmp1 = BlankCheckValue(ds_row.Item("todoke_name2"), TypeS.Str)
             drawdata.stringLT(tmp1, Ax + 1.6, Ay + 2.6, 12, 5.2, 0.5)
             drawdata.stringLT(tmp1, Ax + 1.6, Ay + 2.7 + 7.9, 12, 5.5, 0.4)
-            tmp1 = BlankCheckValue(ds_row.Item("todoke_name"), TypeS) + " "
+            tmp1 = BlankCheckValue(ds_row.Item("todoke_name"), TypeS.Str) + " "
             ' "002" and "003" give the other two honorifics. "001", a blank or any unknown code
             ' gives 様.
-            Select Case BlankCheckValue(ds_row.Item("todoke_keisyo"), TypeS)
+            Select Case BlankCheckValue(ds_row.Item("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     tmp1 += "様"
                 Case "002"
@@ -507,28 +507,28 @@ Public Class Cpt_A5_inkjet_collect
                 Select Case ds_row.Item("irai_print_kbn").ToString()
                     Case "1"
                         '電話番号のみ
-                        drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("irai_tel"), TypeS), Ax + 1.6, Ay + 3.8, 10, 2.2, 0.3)
-                        drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("irai_tel"), TypeS), Ax + 1.6, Ay + 4.1 + 7.4, 10, 2.2, 0.3)
-                        drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("irai_tel"), TypeS), Ax + 1.7 + 10, Ay + 4.1 + 7.4, 10, 2.2, 0.3)
+                        drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("irai_tel"), TypeS.Str), Ax + 1.6, Ay + 3.8, 10, 2.2, 0.3)
+                        drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("irai_tel"), TypeS.Str), Ax + 1.6, Ay + 4.1 + 7.4, 10, 2.2, 0.3)
+                        drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("irai_tel"), TypeS.Str), Ax + 1.7 + 10, Ay + 4.1 + 7.4, 10, 2.2, 0.3)
 
-                        If BlankCheckValue(ds_row.Item("irai_zip"), TypeS) = "" Then
+                        If BlankCheckValue(ds_row.Item("irai_zip"), TypeS.Str) = "" Then
                             tmp1 = ""
                         Else
-                            tmp1 = "〒" + Mid(BlankCheckValue(ds_row.Item("irai_zip"), TypeS), 1, 3) + "-" + Mid(BlankCheckValue(ds_row.Item("irai_zip"), TypeS), 4)
+                            tmp1 = "〒" + Mid(BlankCheckValue(ds_row.Item("irai_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(ds_row.Item("irai_zip"), TypeS.Str), 4)
                         End If
                         drawdata.stringLT(tmp1, Ax + 4.6, Ay + 3.8, 10, 1.2, 0.3)
                         drawdata.stringLT(tmp1, Ax + 5.1, Ay + 4.1 + 7.4, 10, 1.2, 0.3)
                         drawdata.stringLT(tmp1, Ax + 5.1 + 9, Ay + 4.1 + 7.4, 10, 1.2, 0.3)
-                        tmp1 = BlankCheckValue(ds_row.Item("irai_add1"), TypeS) + vbCrLf + BlankCheckValue(ds_row.Item("irai_add2"), TypeS)
+                        tmp1 = BlankCheckValue(ds_row.Item("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(ds_row.Item("irai_add2"), TypeS.Str)
                         drawdata.stringLT(tmp1, Ax + 1.6, Ay + 4.1, 10, 4.2, 0.6)
                         drawdata.stringLT(tmp1, Ax + 1.6, Ay + 4.4 + 7.4, 10, 5, 0.6)
                         drawdata.stringLT(tmp1, Ax + 1.7 + 10, Ay + 4.4 + 7.4, 10, 4, 0.6)
-                        tmp1 = BlankCheckValue(ds_row.Item("irai_name2"), TypeS)
+                        tmp1 = BlankCheckValue(ds_row.Item("irai_name2"), TypeS.Str)
                         drawdata.stringLT(tmp1, Ax + 1.6, Ay + 4.7, 10, 4.2, 0.3)
                         drawdata.stringLT(tmp1, Ax + 1.6, Ay + 5.0 + 7.4, 10, 5, 0.3)
                         drawdata.stringLT(tmp1, Ax + 1.7 + 10, Ay + 5.0 + 7.4, 10, 4, 0.3)
-                        tmp1 = BlankCheckValue(ds_row.Item("irai_name"), TypeS) + " "
-                        Select Case BlankCheckValue(ds_row.Item("irai_keisyo"), TypeS)
+                        tmp1 = BlankCheckValue(ds_row.Item("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(ds_row.Item("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 tmp1 += "様"
                             Case "002"
@@ -544,26 +544,26 @@ Public Class Cpt_A5_inkjet_collect
 
                     Case "2"
                         '会社名あり
-                        drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("company_tel"), TypeS), Ax + 1.6, Ay + 3.8, 10, 2.2, 0.3)
-                        drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("company_tel"), TypeS), Ax + 1.6, Ay + 4.1 + 7.4, 10, 2.2, 0.3)
-                        drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("company_tel"), TypeS), Ax + 1.7 + 10, Ay + 4.1 + 7.4, 10, 2.2, 0.3)
-                        If BlankCheckValue(ds_row.Item("company_zip"), TypeS) = "" Then
+                        drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("company_tel"), TypeS.Str), Ax + 1.6, Ay + 3.8, 10, 2.2, 0.3)
+                        drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("company_tel"), TypeS.Str), Ax + 1.6, Ay + 4.1 + 7.4, 10, 2.2, 0.3)
+                        drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("company_tel"), TypeS.Str), Ax + 1.7 + 10, Ay + 4.1 + 7.4, 10, 2.2, 0.3)
+                        If BlankCheckValue(ds_row.Item("company_zip"), TypeS.Str) = "" Then
                             tmp1 = ""
                         Else
-                            tmp1 = "〒" + Mid(BlankCheckValue(ds_row.Item("company_zip"), TypeS), 1, 3) + "-" + Mid(BlankCheckValue(ds_row.Item("company_zip"), TypeS), 4)
+                            tmp1 = "〒" + Mid(BlankCheckValue(ds_row.Item("company_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(ds_row.Item("company_zip"), TypeS.Str), 4)
                         End If
                         drawdata.stringLT(tmp1, Ax + 4.6, Ay + 3.8, 10, 1.2, 0.3)
                         drawdata.stringLT(tmp1, Ax + 5.1, Ay + 4.1 + 7.4, 10, 1.2, 0.3)
                         drawdata.stringLT(tmp1, Ax + 5.1 + 9, Ay + 4.1 + 7.4, 10, 1.2, 0.3)
-                        tmp1 = BlankCheckValue(ds_row.Item("company_add1"), TypeS) + vbCrLf + BlankCheckValue(ds_row.Item("company_add2"), TypeS)
+                        tmp1 = BlankCheckValue(ds_row.Item("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(ds_row.Item("company_add2"), TypeS.Str)
                         drawdata.stringLT(tmp1, Ax + 1.6, Ay + 4.1, 10, 4.2, 0.6)
                         drawdata.stringLT(tmp1, Ax + 1.6, Ay + 4.4 + 7.4, 10, 5, 0.6)
                         drawdata.stringLT(tmp1, Ax + 1.7 + 10, Ay + 4.4 + 7.4, 10, 4, 0.6)
-                        tmp1 = BlankCheckValue(ds_row.Item("company_name"), TypeS)
+                        tmp1 = BlankCheckValue(ds_row.Item("company_name"), TypeS.Str)
                         drawdata.stringLT(tmp1, Ax + 1.6, Ay + 4.7, 10, 4.2, 0.3)
                         drawdata.stringLT(tmp1, Ax + 1.6, Ay + 5.0 + 7.4, 10, 5, 0.3)
                         drawdata.stringLT(tmp1, Ax + 1.7 + 10, Ay + 5.0 + 7.4, 10, 4, 0.3)
-                        tmp1 = BlankCheckValue(ds_row.Item("daihyo_name"), TypeS) + " "
+                        tmp1 = BlankCheckValue(ds_row.Item("daihyo_name"), TypeS.Str) + " "
                         drawdata.stringLT(tmp1, Ax + 1.6, Ay + 5, 10, 5, 0.4)
                         drawdata.stringLT(tmp1, Ax + 1.6, Ay + 5.3 + 7.4, 10, 7, 0.3)
                         drawdata.stringLT(tmp1, Ax + 1.7 + 10, Ay + 5.3 + 7.4, 10, 5, 0.3)
@@ -572,27 +572,27 @@ Public Class Cpt_A5_inkjet_collect
                 End Select
             Else
                 '電話番号のみ
-                drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("irai_tel"), TypeS), Ax + 1.6, Ay + 3.8, 10, 2.2, 0.3)
-                drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("irai_tel"), TypeS), Ax + 1.6, Ay + 4.1 + 7.4, 10, 2.2, 0.3)
-                drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("irai_tel"), TypeS), Ax + 1.7 + 10, Ay + 4.1 + 7.4, 10, 2.2, 0.3)
-                If BlankCheckValue(ds_row.Item("irai_zip"), TypeS) = "" Then
+                drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("irai_tel"), TypeS.Str), Ax + 1.6, Ay + 3.8, 10, 2.2, 0.3)
+                drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("irai_tel"), TypeS.Str), Ax + 1.6, Ay + 4.1 + 7.4, 10, 2.2, 0.3)
+                drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("irai_tel"), TypeS.Str), Ax + 1.7 + 10, Ay + 4.1 + 7.4, 10, 2.2, 0.3)
+                If BlankCheckValue(ds_row.Item("irai_zip"), TypeS.Str) = "" Then
                     tmp1 = ""
                 Else
-                    tmp1 = "〒" + Mid(BlankCheckValue(ds_row.Item("irai_zip"), TypeS), 1, 3) + "-" + Mid(BlankCheckValue(ds_row.Item("irai_zip"), TypeS), 4)
+                    tmp1 = "〒" + Mid(BlankCheckValue(ds_row.Item("irai_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(ds_row.Item("irai_zip"), TypeS.Str), 4)
                 End If
                 drawdata.stringLT(tmp1, Ax + 4.6, Ay + 3.8, 10, 1.2, 0.3)
                 drawdata.stringLT(tmp1, Ax + 5.1, Ay + 4.1 + 7.4, 10, 1.2, 0.3)
                 drawdata.stringLT(tmp1, Ax + 5.1 + 9, Ay + 4.1 + 7.4, 10, 1.2, 0.3)
-                tmp1 = BlankCheckValue(ds_row.Item("irai_add1"), TypeS) + vbCrLf + BlankCheckValue(ds_row.Item("irai_add2"), TypeS)
+                tmp1 = BlankCheckValue(ds_row.Item("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(ds_row.Item("irai_add2"), TypeS.Str)
                 drawdata.stringLT(tmp1, Ax + 1.6, Ay + 4.1, 10, 4.2, 0.6)
                 drawdata.stringLT(tmp1, Ax + 1.6, Ay + 4.4 + 7.4, 10, 5, 0.6)
                 drawdata.stringLT(tmp1, Ax + 1.7 + 10, Ay + 4.4 + 7.4, 10, 4, 0.6)
-                tmp1 = BlankCheckValue(ds_row.Item("irai_name2"), TypeS)
+                tmp1 = BlankCheckValue(ds_row.Item("irai_name2"), TypeS.Str)
                 drawdata.stringLT(tmp1, Ax + 1.6, Ay + 4.7, 10, 4.2, 0.3)
                 drawdata.stringLT(tmp1, Ax + 1.6, Ay + 5 + 7.4, 10, 5, 0.3)
                 drawdata.stringLT(tmp1, Ax + 1.7 + 10, Ay + 5 + 7.4, 10, 4, 0.3)
-                tmp1 = BlankCheckValue(ds_row.Item("irai_name"), TypeS) + " "
-                Select Case BlankCheckValue(ds_row.Item("irai_keisyo"), TypeS)
+                tmp1 = BlankCheckValue(ds_row.Item("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(ds_row.Item("irai_keisyo"), TypeS.Str)
                     Case "001"
                         tmp1 += "様"
                     Case "002"
@@ -612,19 +612,19 @@ Public Class Cpt_A5_inkjet_collect
             If ds_row.Item("print_flg1").ToString() = "1" Then
                 ' Each product line shows " × n" only when the quantity is not 0. Lines are joined
                 ' with CrLf, with no leading break when earlier lines were skipped.
-                tmp1 = BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name1"), TypeS) & IIf(BlankCheckValue(ds_row.Item("Syohin_su1"), TypeI) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su1"), TypeI).ToString()), TypeS)
+                tmp1 = BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(ds_row.Item("Syohin_su1"), TypeI) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su1"), TypeI).ToString()), TypeS.Str)
             End If
             If ds_row.Item("print_flg2").ToString() = "1" Then
                 If tmp1 <> "" Then
                     tmp1 &= vbCrLf
                 End If
-                tmp1 = tmp1 + BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name2"), TypeS) & IIf(BlankCheckValue(ds_row.Item("Syohin_su2"), TypeI) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su2"), TypeI).ToString()), TypeS)
+                tmp1 = tmp1 + BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(ds_row.Item("Syohin_su2"), TypeI) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su2"), TypeI).ToString()), TypeS.Str)
             End If
             If ds_row.Item("print_flg3").ToString() = "1" Then
                 If tmp1 <> "" Then
                     tmp1 &= vbCrLf
                 End If
-                tmp1 = tmp1 + BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name3"), TypeS) & IIf(BlankCheckValue(ds_row.Item("Syohin_su3"), TypeI) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su3"), TypeI).ToString()), TypeS)
+                tmp1 = tmp1 + BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(ds_row.Item("Syohin_su3"), TypeI) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su3"), TypeI).ToString()), TypeS.Str)
             End If
             drawdata.stringLT(tmp1, Ax + 1.6, Ay + 5.5, 12, 4, 1.35)
             drawdata.stringLT(tmp1, Ax + 1.6, Ay + 5.6 + 7.4, 12, 7, 0.8)
@@ -632,16 +632,16 @@ Public Class Cpt_A5_inkjet_collect
 
             tmp1 = ""
             If ds_row.Item("tekiyo_print_kbn").ToString() = "1" Then
-                tmp1 = BlankCheckValue(ds_row.Item("tekiyo"), TypeS)
+                tmp1 = BlankCheckValue(ds_row.Item("tekiyo"), TypeS.Str)
                 drawdata.stringLT(tmp1, Ax + 1.6, Ay + 6.7, 10, 4, 0.6)
             End If
             tmp1 = ""
 
             If ds_row.Item("nosi_print_kbn").ToString() = "1" Then
-                tmp1 = BlankCheckValue(ds_row.Item("nosi"), TypeS)
+                tmp1 = BlankCheckValue(ds_row.Item("nosi"), TypeS.Str)
                 drawdata.stringLT(tmp1, Ax + 1.6, Ay + 7.2, 10, 2.6, 0.6)
             End If
-            toiawase_no = BlankCheckValue(ds_row.Item("toiawase"), TypeS)
+            toiawase_no = BlankCheckValue(ds_row.Item("toiawase"), TypeS.Str)
             If toiawase_no <> "" Then
                 ' toiawase must have at least twelve characters, or Substring throws outside any
                 ' Try and the page fails. Sample '111111111111' prints as "1111-1111-1111".
@@ -667,13 +667,13 @@ Public Class Cpt_A5_inkjet_collect
                 ' Years are padded with spaces to four characters before taking the last two, so
                 ' short values cannot make Substring throw. A four-digit year prints its last two
                 ' digits.
-                drawdata.stringLT(BlankCheckValue(ds_row.Item("ukedt_yy"), TypeS).ToString.PadLeft(4, " ").Substring(2, 2) + "年", Ax + 8.4, Ay + 1.65, 8, 0.4, 0.3)
-                drawdata.stringLT(BlankCheckValue(ds_row.Item("ukedt_mm"), TypeS).ToString.PadLeft(2, " ") & "月", Ax + 9.1, Ay + 1.65, 8, 0.4, 0.3)
-                drawdata.stringLT(BlankCheckValue(ds_row.Item("ukedt_dd"), TypeS).ToString.PadLeft(2, " ") & "日", Ax + 9.8, Ay + 1.65, 8, 0.4, 0.3)
+                drawdata.stringLT(BlankCheckValue(ds_row.Item("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " ").Substring(2, 2) + "年", Ax + 8.4, Ay + 1.65, 8, 0.4, 0.3)
+                drawdata.stringLT(BlankCheckValue(ds_row.Item("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " ") & "月", Ax + 9.1, Ay + 1.65, 8, 0.4, 0.3)
+                drawdata.stringLT(BlankCheckValue(ds_row.Item("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " ") & "日", Ax + 9.8, Ay + 1.65, 8, 0.4, 0.3)
 
-                drawdata.stringLT(BlankCheckValue(ds_row.Item("ukedt_yy"), TypeS).ToString.PadLeft(4, " ").Substring(2, 2) + "年", Ax + 8.2, Ay + 1.75 + 7.9, 8, 0.4, 0.3)
-                drawdata.stringLT(BlankCheckValue(ds_row.Item("ukedt_mm"), TypeS).ToString.PadLeft(2, " ") & "月", Ax + 8.9, Ay + 1.75 + 7.9, 8, 0.4, 0.3)
-                drawdata.stringLT(BlankCheckValue(ds_row.Item("ukedt_dd"), TypeS).ToString.PadLeft(2, " ") & "日", Ax + 9.6, Ay + 1.75 + 7.9, 8, 0.4, 0.3)
+                drawdata.stringLT(BlankCheckValue(ds_row.Item("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " ").Substring(2, 2) + "年", Ax + 8.2, Ay + 1.75 + 7.9, 8, 0.4, 0.3)
+                drawdata.stringLT(BlankCheckValue(ds_row.Item("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " ") & "月", Ax + 8.9, Ay + 1.75 + 7.9, 8, 0.4, 0.3)
+                drawdata.stringLT(BlankCheckValue(ds_row.Item("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " ") & "日", Ax + 9.6, Ay + 1.75 + 7.9, 8, 0.4, 0.3)
 
             End If
             '配達指定日を出力するかのフラグが"1"のときのみ
@@ -771,7 +771,7 @@ Public Class Cpt_A5_inkjet_collect
             End Select
 
             tmp1 = ""
-            tmp1 = BlankCheckValue(ds_row.Item("lcd"), TypeS)
+            tmp1 = BlankCheckValue(ds_row.Item("lcd"), TypeS.Str)
             drawdata.stringLT(tmp1, Ax + 2.2, Ay + 8.0, 7, 1, 0.3)
             drawdata.stringLT(tmp1, Ax + 9.3, Ay + 8.43 + 5.2, 7, 1, 0.3)
 
@@ -784,23 +784,23 @@ Public Class Cpt_A5_inkjet_collect
             wk_date = CType(Date.Today.AddDays(29), DateTime)
             drawdata.stringLT(wk_date.Year.ToString.Substring(2, 2) + "年" + wk_date.Month.ToString("00") + "月" + wk_date.Day.ToString("00") + "日迄", Ax + 2.8, Ay + 7.7, 7, 2.2, 0.4)
             '配達先電話番号
-            drawdata.stringLC("TEL." + BlankCheckValue(ds_row.Item("todoke_tel"), TypeS), Ax + 11.6, Ay + 0.1, 9.5, 6.5, 0.5)
+            drawdata.stringLC("TEL." + BlankCheckValue(ds_row.Item("todoke_tel"), TypeS.Str), Ax + 11.6, Ay + 0.1, 9.5, 6.5, 0.5)
             tmp1 = ""
-            If BlankCheckValue(ds_row.Item("todoke_zip"), TypeS) = "" Then
+            If BlankCheckValue(ds_row.Item("todoke_zip"), TypeS.Str) = "" Then
                 tmp1 = ""
             Else
-                tmp1 = "〒" + Mid(BlankCheckValue(ds_row.Item("todoke_zip"), TypeS), 1, 3) + "-" + Mid(BlankCheckValue(ds_row.Item("todoke_zip"), TypeS), 4)
+                tmp1 = "〒" + Mid(BlankCheckValue(ds_row.Item("todoke_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(ds_row.Item("todoke_zip"), TypeS.Str), 4)
             End If
             drawdata.stringLC(tmp1, Ax + 14.8, Ay + 0.1, 9.5, 6.5, 0.5)
             tmp1 = ""
-            tmp1 = BlankCheckValue(ds_row.Item("todoke_add1"), TypeS) + vbCrLf + BlankCheckValue(ds_row.Item("todoke_add2"), TypeS)
+            tmp1 = BlankCheckValue(ds_row.Item("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(ds_row.Item("todoke_add2"), TypeS.Str)
             drawdata.stringLT(tmp1, Ax + 11.6, Ay + 0.6, 12, 5.8, 1.1)
             tmp1 = ""
-            tmp1 = BlankCheckValue(ds_row.Item("todoke_name2"), TypeS)
+            tmp1 = BlankCheckValue(ds_row.Item("todoke_name2"), TypeS.Str)
             drawdata.stringLT(tmp1, Ax + 11.6, Ay + 1.7, 11, 6.5, 0.5)
             tmp1 = ""
-            tmp1 = BlankCheckValue(ds_row.Item("todoke_name"), TypeS) + " "
-            Select Case BlankCheckValue(ds_row.Item("todoke_keisyo"), TypeS)
+            tmp1 = BlankCheckValue(ds_row.Item("todoke_name"), TypeS.Str) + " "
+            Select Case BlankCheckValue(ds_row.Item("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     tmp1 += "様"
                 Case "002"
@@ -818,19 +818,19 @@ Public Class Cpt_A5_inkjet_collect
                 Select Case ds_row.Item("irai_print_kbn").ToString()
                     Case "1"
                         '電話番号のみ
-                        drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("irai_tel"), TypeS), Ax + 11.6, Ay + 2.7, 12, 2.2, 0.3)
-                        If BlankCheckValue(ds_row.Item("irai_zip"), TypeS) = "" Then
+                        drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("irai_tel"), TypeS.Str), Ax + 11.6, Ay + 2.7, 12, 2.2, 0.3)
+                        If BlankCheckValue(ds_row.Item("irai_zip"), TypeS.Str) = "" Then
                             tmp1 = ""
                         Else
-                            tmp1 = "〒" + Mid(BlankCheckValue(ds_row.Item("irai_zip"), TypeS), 1, 3) + "-" + Mid(BlankCheckValue(ds_row.Item("irai_zip"), TypeS), 4)
+                            tmp1 = "〒" + Mid(BlankCheckValue(ds_row.Item("irai_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(ds_row.Item("irai_zip"), TypeS.Str), 4)
                         End If
                         drawdata.stringLT(tmp1, Ax + 14.4, Ay + 2.7, 12, 1.2, 0.3)
-                        tmp1 = BlankCheckValue(ds_row.Item("irai_add1"), TypeS) + vbCrLf + BlankCheckValue(ds_row.Item("irai_add2"), TypeS)
+                        tmp1 = BlankCheckValue(ds_row.Item("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(ds_row.Item("irai_add2"), TypeS.Str)
                         drawdata.stringLT(tmp1, Ax + 11.6, Ay + 3.0, 12, 6, 0.7)
-                        tmp1 = BlankCheckValue(ds_row.Item("irai_name2"), TypeS)
+                        tmp1 = BlankCheckValue(ds_row.Item("irai_name2"), TypeS.Str)
                         drawdata.stringLT(tmp1, Ax + 11.6, Ay + 3.7, 11, 6, 0.4)
-                        tmp1 = BlankCheckValue(ds_row.Item("irai_name"), TypeS) + " "
-                        Select Case BlankCheckValue(ds_row.Item("irai_keisyo"), TypeS)
+                        tmp1 = BlankCheckValue(ds_row.Item("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(ds_row.Item("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 tmp1 += "様"
                             Case "002"
@@ -845,37 +845,37 @@ Public Class Cpt_A5_inkjet_collect
                     Case "2"
                         '会社名あり
                         '電話番号のみ
-                        drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("company_tel"), TypeS), Ax + 11.6, Ay + 2.7, 12, 2.2, 0.3)
-                        If BlankCheckValue(ds_row.Item("company_zip"), TypeS) = "" Then
+                        drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("company_tel"), TypeS.Str), Ax + 11.6, Ay + 2.7, 12, 2.2, 0.3)
+                        If BlankCheckValue(ds_row.Item("company_zip"), TypeS.Str) = "" Then
                             tmp1 = ""
                         Else
-                            tmp1 = "〒" + Mid(BlankCheckValue(ds_row.Item("company_zip"), TypeS), 1, 3) + "-" + Mid(BlankCheckValue(ds_row.Item("company_zip"), TypeS), 4)
+                            tmp1 = "〒" + Mid(BlankCheckValue(ds_row.Item("company_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(ds_row.Item("company_zip"), TypeS.Str), 4)
                         End If
                         drawdata.stringLT(tmp1, Ax + 14.4, Ay + 2.7, 12, 1.2, 0.3)
-                        tmp1 = BlankCheckValue(ds_row.Item("company_add1"), TypeS) + vbCrLf + BlankCheckValue(ds_row.Item("company_add2"), TypeS)
+                        tmp1 = BlankCheckValue(ds_row.Item("company_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(ds_row.Item("company_add2"), TypeS.Str)
                         drawdata.stringLT(tmp1, Ax + 11.6, Ay + 3.0, 12, 6, 0.7)
-                        tmp1 = BlankCheckValue(ds_row.Item("company_name"), TypeS)
+                        tmp1 = BlankCheckValue(ds_row.Item("company_name"), TypeS.Str)
                         drawdata.stringLT(tmp1, Ax + 11.6, Ay + 3.7, 11, 6, 0.4)
-                        tmp1 = BlankCheckValue(ds_row.Item("daihyo_name"), TypeS) + " "
+                        tmp1 = BlankCheckValue(ds_row.Item("daihyo_name"), TypeS.Str) + " "
                         drawdata.stringLT(tmp1, Ax + 11.6, Ay + 4.1, 12, 6, 0.4)
                     Case Else
 
                 End Select
             Else
                 '電話番号のみ
-                drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("irai_tel"), TypeS), Ax + 11.6, Ay + 2.7, 12, 2.2, 0.3)
-                If BlankCheckValue(ds_row.Item("irai_zip"), TypeS) = "" Then
+                drawdata.stringLT("TEL." + BlankCheckValue(ds_row.Item("irai_tel"), TypeS.Str), Ax + 11.6, Ay + 2.7, 12, 2.2, 0.3)
+                If BlankCheckValue(ds_row.Item("irai_zip"), TypeS.Str) = "" Then
                     tmp1 = ""
                 Else
-                    tmp1 = "〒" + Mid(BlankCheckValue(ds_row.Item("irai_zip"), TypeS), 1, 3) + "-" + Mid(BlankCheckValue(ds_row.Item("irai_zip"), TypeS), 4)
+                    tmp1 = "〒" + Mid(BlankCheckValue(ds_row.Item("irai_zip"), TypeS.Str), 1, 3) + "-" + Mid(BlankCheckValue(ds_row.Item("irai_zip"), TypeS.Str), 4)
                 End If
                 drawdata.stringLT(tmp1, Ax + 14.4, Ay + 2.7, 12, 1.2, 0.3)
-                tmp1 = BlankCheckValue(ds_row.Item("irai_add1"), TypeS) + vbCrLf + BlankCheckValue(ds_row.Item("irai_add2"), TypeS)
+                tmp1 = BlankCheckValue(ds_row.Item("irai_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(ds_row.Item("irai_add2"), TypeS.Str)
                 drawdata.stringLT(tmp1, Ax + 11.6, Ay + 3.0, 12, 6, 0.7)
-                tmp1 = BlankCheckValue(ds_row.Item("irai_name2"), TypeS)
+                tmp1 = BlankCheckValue(ds_row.Item("irai_name2"), TypeS.Str)
                 drawdata.stringLT(tmp1, Ax + 11.6, Ay + 3.7, 11, 6, 0.4)
-                tmp1 = BlankCheckValue(ds_row.Item("irai_name"), TypeS) + " "
-                Select Case BlankCheckValue(ds_row.Item("irai_keisyo"), TypeS)
+                tmp1 = BlankCheckValue(ds_row.Item("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(ds_row.Item("irai_keisyo"), TypeS.Str)
                     Case "001"
                         tmp1 += "様"
                     Case "002"
@@ -893,28 +893,28 @@ Public Class Cpt_A5_inkjet_collect
             ' Here each product has its own fixed position, so a skipped product leaves a gap
             ' rather than closing up.
             If ds_row.Item("print_flg1").ToString() = "1" Then
-                tmp1 = BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name1"), TypeS) & IIf(BlankCheckValue(ds_row.Item("Syohin_su1"), TypeI) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su1"), TypeI).ToString()), TypeS)
+                tmp1 = BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(ds_row.Item("Syohin_su1"), TypeI) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su1"), TypeI).ToString()), TypeS.Str)
                 drawdata.stringLT(tmp1, Ax + 11.6, Ay + 4.4, 8, 8, 0.5)
             End If
 
             tmp1 = ""
             If ds_row.Item("print_flg2").ToString() = "1" Then
-                tmp1 = BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name2"), TypeS) & IIf(BlankCheckValue(ds_row.Item("Syohin_su2"), TypeI) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su2"), TypeI).ToString()), TypeS)
+                tmp1 = BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(ds_row.Item("Syohin_su2"), TypeI) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su2"), TypeI).ToString()), TypeS.Str)
                 drawdata.stringLT(tmp1, Ax + 11.6, Ay + 4.7, 8, 8, 0.5)
             End If
             tmp1 = ""
             If ds_row.Item("print_flg3").ToString() = "1" Then
-                tmp1 = BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name3"), TypeS) & IIf(BlankCheckValue(ds_row.Item("Syohin_su3"), TypeI) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su3"), TypeI).ToString()), TypeS)
+                tmp1 = BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(ds_row.Item("Syohin_su3"), TypeI) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su3"), TypeI).ToString()), TypeS.Str)
                 drawdata.stringLT(tmp1, Ax + 11.6, Ay + 5.0, 8, 4, 0.3)
             End If
             tmp1 = ""
             If ds_row.Item("tekiyo_print_kbn").ToString() = "1" Then
-                tmp1 = BlankCheckValue(ds_row.Item("tekiyo"), TypeS)
+                tmp1 = BlankCheckValue(ds_row.Item("tekiyo"), TypeS.Str)
             End If
             ' tekiyo and nosi share one line here, separated by a space. When only nosi is
             ' printed, the line starts with a space.
             If ds_row.Item("nosi_print_kbn").ToString() = "1" Then
-                tmp1 = tmp1 + " " + BlankCheckValue(ds_row.Item("nosi"), TypeS)
+                tmp1 = tmp1 + " " + BlankCheckValue(ds_row.Item("nosi"), TypeS.Str)
             End If
             drawdata.stringLT(tmp1, Ax + 11.6, Ay + 5.3, 8, 5.6, 0.3)
 
@@ -937,9 +937,9 @@ Public Class Cpt_A5_inkjet_collect
             End If
 
             If ds_row.Item("ukedt_print_kbn").ToString() = "1" Then
-                drawdata.stringLT(BlankCheckValue(ds_row.Item("ukedt_yy"), TypeS).ToString.PadLeft(4, " ").Substring(2, 2) + "年", Ax + 18.4, Ay + 0.6, 8, 0.4, 0.3)
-                drawdata.stringLT(BlankCheckValue(ds_row.Item("ukedt_mm"), TypeS).ToString.PadLeft(2, " ") & "月", Ax + 19, Ay + 0.6, 8, 0.4, 0.3)
-                drawdata.stringLT(BlankCheckValue(ds_row.Item("ukedt_dd"), TypeS).ToString.PadLeft(2, " ") & "日", Ax + 19.55, Ay + 0.6, 8, 0.4, 0.3)
+                drawdata.stringLT(BlankCheckValue(ds_row.Item("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " ").Substring(2, 2) + "年", Ax + 18.4, Ay + 0.6, 8, 0.4, 0.3)
+                drawdata.stringLT(BlankCheckValue(ds_row.Item("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " ") & "月", Ax + 19, Ay + 0.6, 8, 0.4, 0.3)
+                drawdata.stringLT(BlankCheckValue(ds_row.Item("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " ") & "日", Ax + 19.55, Ay + 0.6, 8, 0.4, 0.3)
             End If
             '配達指定日を出力するかのフラグが"1"のときのみ
             If ds_row.Item("haitatu_print_kbn").ToString() = "1" Then
@@ -991,11 +991,11 @@ Public Class Cpt_A5_inkjet_collect
 
             Select Case ds_row.Item("cool_kbn").ToString
                 Case "1"
-                    If BlankCheckValue(ds_row.Item("haso_print_kbn"), TypeS).ToString = "1" Then
+                    If BlankCheckValue(ds_row.Item("haso_print_kbn"), TypeS.Str).ToString = "1" Then
                     Else
                     End If
                 Case "2"
-                    If BlankCheckValue(ds_row.Item("haso_print_kbn"), TypeS).ToString = "1" Then
+                    If BlankCheckValue(ds_row.Item("haso_print_kbn"), TypeS.Str).ToString = "1" Then
                     Else
                     End If
 
@@ -1003,7 +1003,7 @@ Public Class Cpt_A5_inkjet_collect
             End Select
 
             tmp1 = ""
-            tmp1 = BlankCheckValue(ds_row.Item("lcd"), TypeS)
+            tmp1 = BlankCheckValue(ds_row.Item("lcd"), TypeS.Str)
             drawdata.stringLT(tmp1, Ax + 19.35, Ay + 3.85, 7, 1, 0.3)
 
             drawdata.stringLT("0120-01-9625", Ax + 12.2, Ay + 5.65, 8, 2.2, 0.4)

@@ -235,20 +235,20 @@ Public Class Cpt_A5_inkjet_tyaku
                 ' the list.
                 If dsFixData.Tables.Count > 0 Then
                     For Each dsFixData_tbl As DataRow In dsFixData.Tables(0).Rows
-                        If BlankCheckValue(dsFixData_tbl.Item("prtno"), TypeS).ToString = "243" Then
+                        If BlankCheckValue(dsFixData_tbl.Item("prtno"), TypeS.Str).ToString = "243" Then
                             ' Field layout of each entry: 0 prtno, 1 x, 2 y, 3 x1, 4 y1, 5 wid, 6
                             ' heig, 7 syurui, 8 moji, 9 mojisize.
                             Dim addstr() As String = Array.CreateInstance(GetType(String), 10)
-                            addstr(0) = BlankCheckValue(dsFixData_tbl.Item("prtno"), TypeS).ToString
-                            addstr(1) = BlankCheckValue(dsFixData_tbl.Item("x"), TypeS).ToString
-                            addstr(2) = BlankCheckValue(dsFixData_tbl.Item("y"), TypeS).ToString
-                            addstr(3) = BlankCheckValue(dsFixData_tbl.Item("x1"), TypeS).ToString
-                            addstr(4) = BlankCheckValue(dsFixData_tbl.Item("y1"), TypeS).ToString
-                            addstr(5) = BlankCheckValue(dsFixData_tbl.Item("wid"), TypeS).ToString
-                            addstr(6) = BlankCheckValue(dsFixData_tbl.Item("heig"), TypeS).ToString
-                            addstr(7) = BlankCheckValue(dsFixData_tbl.Item("syurui"), TypeS).ToString
-                            addstr(8) = BlankCheckValue(dsFixData_tbl.Item("moji"), TypeS).ToString
-                            addstr(9) = BlankCheckValue(dsFixData_tbl.Item("mojisize"), TypeS).ToString
+                            addstr(0) = BlankCheckValue(dsFixData_tbl.Item("prtno"), TypeS.Str).ToString
+                            addstr(1) = BlankCheckValue(dsFixData_tbl.Item("x"), TypeS.Str).ToString
+                            addstr(2) = BlankCheckValue(dsFixData_tbl.Item("y"), TypeS.Str).ToString
+                            addstr(3) = BlankCheckValue(dsFixData_tbl.Item("x1"), TypeS.Str).ToString
+                            addstr(4) = BlankCheckValue(dsFixData_tbl.Item("y1"), TypeS.Str).ToString
+                            addstr(5) = BlankCheckValue(dsFixData_tbl.Item("wid"), TypeS.Str).ToString
+                            addstr(6) = BlankCheckValue(dsFixData_tbl.Item("heig"), TypeS.Str).ToString
+                            addstr(7) = BlankCheckValue(dsFixData_tbl.Item("syurui"), TypeS.Str).ToString
+                            addstr(8) = BlankCheckValue(dsFixData_tbl.Item("moji"), TypeS.Str).ToString
+                            addstr(9) = BlankCheckValue(dsFixData_tbl.Item("mojisize"), TypeS.Str).ToString
                             fixprintdata.Add(addstr)
                         End If
                     Next
@@ -264,18 +264,18 @@ Public Class Cpt_A5_inkjet_tyaku
                     dsFixData.ReadXml(My.Application.Info.DirectoryPath & "\" & "fixb2print.xml")
                     If dsFixData.Tables.Count > 0 Then
                         For Each dsFixData_tbl As DataRow In dsFixData.Tables(0).Rows
-                            If BlankCheckValue(dsFixData_tbl.Item("prtno"), TypeS).ToString = "244" Then
+                            If BlankCheckValue(dsFixData_tbl.Item("prtno"), TypeS.Str).ToString = "244" Then
                                 Dim addstr() As String = Array.CreateInstance(GetType(String), 10)
-                                addstr(0) = BlankCheckValue(dsFixData_tbl.Item("prtno"), TypeS).ToString
-                                addstr(1) = BlankCheckValue(dsFixData_tbl.Item("x"), TypeS).ToString
-                                addstr(2) = BlankCheckValue(dsFixData_tbl.Item("y"), TypeS).ToString
-                                addstr(3) = BlankCheckValue(dsFixData_tbl.Item("x1"), TypeS).ToString
-                                addstr(4) = BlankCheckValue(dsFixData_tbl.Item("y1"), TypeS).ToString
-                                addstr(5) = BlankCheckValue(dsFixData_tbl.Item("wid"), TypeS).ToString
-                                addstr(6) = BlankCheckValue(dsFixData_tbl.Item("heig"), TypeS).ToString
-                                addstr(7) = BlankCheckValue(dsFixData_tbl.Item("syurui"), TypeS).ToString
-                                addstr(8) = BlankCheckValue(dsFixData_tbl.Item("moji"), TypeS).ToString
-                                addstr(9) = BlankCheckValue(dsFixData_tbl.Item("mojisize"), TypeS).ToString
+                                addstr(0) = BlankCheckValue(dsFixData_tbl.Item("prtno"), TypeS.Str).ToString
+                                addstr(1) = BlankCheckValue(dsFixData_tbl.Item("x"), TypeS.Str).ToString
+                                addstr(2) = BlankCheckValue(dsFixData_tbl.Item("y"), TypeS.Str).ToString
+                                addstr(3) = BlankCheckValue(dsFixData_tbl.Item("x1"), TypeS.Str).ToString
+                                addstr(4) = BlankCheckValue(dsFixData_tbl.Item("y1"), TypeS.Str).ToString
+                                addstr(5) = BlankCheckValue(dsFixData_tbl.Item("wid"), TypeS.Str).ToString
+                                addstr(6) = BlankCheckValue(dsFixData_tbl.Item("heig"), TypeS.Str).ToString
+                                addstr(7) = BlankCheckValue(dsFixData_tbl.Item("syurui"), TypeS.Str).ToString
+                                addstr(8) = BlankCheckValue(dsFixData_tbl.Item("moji"), TypeS.Str).ToString
+                                addstr(9) = BlankCheckValue(dsFixData_tbl.Item("mojisize"), TypeS.Str).ToString
                                 fixprintdata.Add(addstr)
                             End If
                         Next
@@ -368,7 +368,7 @@ Public Class Cpt_A5_inkjet_tyaku
             Dim SiwakeNo As String
             ' An empty or blank siwake_cd prints no sorting barcode, no highlight and no sorting
             ' text.
-            If BlankCheckValue(dtr.Item("siwake_cd").ToString, TypeS) = "" Then
+            If BlankCheckValue(dtr.Item("siwake_cd").ToString, TypeS.Str) = "" Then
                 SiwakeNo = ""
             Else
                 ' The sorting number is characters 2 to 7 of siwake_cd, so siwake_cd needs at
@@ -412,39 +412,39 @@ Public Class Cpt_A5_inkjet_tyaku
             ' Each field on the left half is drawn three times: in the top panel, 7.9 units lower,
             ' and 7.9 lower plus 10 to the right. Moving one field means updating all three
             ' positions.
-            layout.stringLT("TEL." & BlankCheckValue(dtr.Item("todoke_tel"), TypeS), jx + 1, jy + 1.6, 10.5, 3.8, 0.6)
+            layout.stringLT("TEL." & BlankCheckValue(dtr.Item("todoke_tel"), TypeS.Str), jx + 1, jy + 1.6, 10.5, 3.8, 0.6)
 
-            layout.stringLT("TEL." & BlankCheckValue(dtr.Item("todoke_tel"), TypeS), jx + 1, jy + 1.7 + 7.9, 9.5, 3.8, 0.5)
-            layout.stringLT("TEL." & BlankCheckValue(dtr.Item("todoke_tel"), TypeS), jx + 1 + 10, jy + 1.7 + 7.9, 9.5, 4.2, 0.5)
+            layout.stringLT("TEL." & BlankCheckValue(dtr.Item("todoke_tel"), TypeS.Str), jx + 1, jy + 1.7 + 7.9, 9.5, 3.8, 0.5)
+            layout.stringLT("TEL." & BlankCheckValue(dtr.Item("todoke_tel"), TypeS.Str), jx + 1 + 10, jy + 1.7 + 7.9, 9.5, 4.2, 0.5)
 
             ' zip
-            If BlankCheckValue(dtr.Item("todoke_zip"), TypeS) = "" Then
+            If BlankCheckValue(dtr.Item("todoke_zip"), TypeS.Str) = "" Then
                 soTEL = ""
             Else
                 ' A zip is split after its third character, so "1234567" becomes "〒123-4567". Mid
                 ' tolerates short values, so "12" becomes "〒12-". An empty zip prints nothing.
-                soTEL = "〒" & Mid(BlankCheckValue(dtr.Item("todoke_zip"), TypeS), 1, 3) & "-" & Mid(BlankCheckValue(dtr.Item("todoke_zip"), TypeS), 4)
+                soTEL = "〒" & Mid(BlankCheckValue(dtr.Item("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dtr.Item("todoke_zip"), TypeS.Str), 4)
             End If
             layout.stringLT(soTEL, jx + 1, jy + 2, 9.5, 3.8, 0.5)
             layout.stringLT(soTEL, jx + 1, jy + 2 + 7.9, 9.5, 3.8, 0.3)
             layout.stringLT(soTEL, jx + 1 + 10, jy + 2 + 7.9, 9.5, 4.2, 0.3)
 
             'ADD 
-            soTEL = BlankCheckValue(dtr.Item("todoke_add1"), TypeS) + vbCrLf + BlankCheckValue(dtr.Item("todoke_add2"), TypeS)
+            soTEL = BlankCheckValue(dtr.Item("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dtr.Item("todoke_add2"), TypeS.Str)
             layout.stringLT(soTEL, jx + 1, jy + 2.4, 12, 3.8, 1.3)
             layout.stringLT(soTEL, jx + 1, jy + 2.3 + 7.9, 10, 3.8, 0.7)
             layout.stringLT(soTEL, jx + 1 + 10, jy + 2.3 + 7.9, 10, 4.2, 0.7)
 
-            soTEL = BlankCheckValue(dtr.Item("todoke_name2"), TypeS)
+            soTEL = BlankCheckValue(dtr.Item("todoke_name2"), TypeS.Str)
             layout.stringLT(soTEL, jx + 1, jy + 3.7, 11, 3.8, 0.8)
             layout.stringLT(soTEL, jx + 1, jy + 3 + 7.9, 10, 3.8, 0.4)
             layout.stringLT(soTEL, jx + 1 + 10, jy + 3 + 7.9, 10, 4.2, 0.4)
 
             '御中
-            soTEL = BlankCheckValue(dtr.Item("todoke_name"), TypeS) + " "
+            soTEL = BlankCheckValue(dtr.Item("todoke_name"), TypeS.Str) + " "
             ' Honorific codes: "001" is 様, "002" is 御中, "003" is 先生. Any other code, including
             ' empty, falls back to 様.
-            Select Case BlankCheckValue(dtr.Item("todoke_keisyo"), TypeS)
+            Select Case BlankCheckValue(dtr.Item("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     soTEL = soTEL + "様"
                 Case "002"
@@ -466,26 +466,26 @@ Public Class Cpt_A5_inkjet_tyaku
             If dtr.Item("irai_id").ToString = dtr.Item("todoke_id").ToString Then
                 Select Case dtr.Item("irai_print_kbn").ToString
                     Case "1" '受取人
-                        layout.stringLT("TEL." & BlankCheckValue(dtr.Item("irai_tel"), TypeS), jx + 1, jy + 5.5, 11, 2.2, 0.3)
-                        layout.stringLT("TEL." & BlankCheckValue(dtr.Item("irai_tel"), TypeS), jx + 1, jy + 4.3 + 7.4, 11, 2.2, 0.2)
-                        layout.stringLT("TEL." & BlankCheckValue(dtr.Item("irai_tel"), TypeS), jx + 1 + 10, jy + 4.2 + 7.4, 11, 2.2, 0.2)
+                        layout.stringLT("TEL." & BlankCheckValue(dtr.Item("irai_tel"), TypeS.Str), jx + 1, jy + 5.5, 11, 2.2, 0.3)
+                        layout.stringLT("TEL." & BlankCheckValue(dtr.Item("irai_tel"), TypeS.Str), jx + 1, jy + 4.3 + 7.4, 11, 2.2, 0.2)
+                        layout.stringLT("TEL." & BlankCheckValue(dtr.Item("irai_tel"), TypeS.Str), jx + 1 + 10, jy + 4.2 + 7.4, 11, 2.2, 0.2)
                         ' zip
-                        If BlankCheckValue(dtr.Item("irai_zip"), TypeS) = "" Then
+                        If BlankCheckValue(dtr.Item("irai_zip"), TypeS.Str) = "" Then
                             soTEL = ""
                         Else
-                            soTEL = "〒" & Mid(BlankCheckValue(dtr.Item("irai_zip"), TypeS), 1, 3) & "-" & Mid(BlankCheckValue(dtr.Item("irai_zip"), TypeS), 4)
+                            soTEL = "〒" & Mid(BlankCheckValue(dtr.Item("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dtr.Item("irai_zip"), TypeS.Str), 4)
                         End If
                         layout.stringLT(soTEL, jx + 3.5, jy + 5.5, 11, 1.2, 0.3)
                         layout.stringLT(soTEL, jx + 3.5, jy + 4.3 + 7.4, 11, 1.2, 0.2)
                         layout.stringLT(soTEL, jx + 3.5 + 10, jy + 4.2 + 7.4, 11, 1.2, 0.2)
                         'ADD 
-                        soTEL = BlankCheckValue(dtr.Item("irai_add1"), TypeS)
-                        If BlankCheckValue(dtr.Item("irai_add2"), TypeS).ToString <> "" Then
-                            soTEL = soTEL & vbCrLf & BlankCheckValue(dtr.Item("irai_add2"), TypeS)
+                        soTEL = BlankCheckValue(dtr.Item("irai_add1"), TypeS.Str)
+                        If BlankCheckValue(dtr.Item("irai_add2"), TypeS.Str).ToString <> "" Then
+                            soTEL = soTEL & vbCrLf & BlankCheckValue(dtr.Item("irai_add2"), TypeS.Str)
                         End If
                         ' When a second name line follows, the address is drawn with a smaller
                         ' last argument (0.6 instead of 0.9), so both lines fit.
-                        If BlankCheckValue(dtr.Item("irai_name2"), TypeS).ToString <> "" Then
+                        If BlankCheckValue(dtr.Item("irai_name2"), TypeS.Str).ToString <> "" Then
                             layout.stringLT(soTEL, jx + 1, jy + 5.8, 11, 3.8, 0.6)
                             layout.stringLT(soTEL, jx + 1, jy + 4.5 + 7.4, 10, 3.8, 0.4)
                             layout.stringLT(soTEL, jx + 1 + 10, jy + 4.4 + 7.4, 10, 4.2, 0.4)
@@ -495,13 +495,13 @@ Public Class Cpt_A5_inkjet_tyaku
                             layout.stringLT(soTEL, jx + 1 + 10, jy + 4.4 + 7.4, 10, 4.2, 0.5)
                         End If
 
-                        soTEL = BlankCheckValue(dtr.Item("irai_name2"), TypeS)
+                        soTEL = BlankCheckValue(dtr.Item("irai_name2"), TypeS.Str)
                         layout.stringLT(soTEL, jx + 1, jy + 6.4, 11, 7.2, 0.3)
                         layout.stringLT(soTEL, jx + 1, jy + 4.9 + 7.4, 11, 3.8, 0.3)
                         layout.stringLT(soTEL, jx + 1 + 10, jy + 4.8 + 7.4, 11, 4.2, 0.3)
 
-                        soTEL = BlankCheckValue(dtr.Item("irai_name"), TypeS) + " "
-                        Select Case BlankCheckValue(dtr.Item("irai_keisyo"), TypeS)
+                        soTEL = BlankCheckValue(dtr.Item("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(dtr.Item("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 soTEL = soTEL + "様"
                             Case "002"
@@ -516,26 +516,26 @@ Public Class Cpt_A5_inkjet_tyaku
                         layout.stringLT(soTEL, jx + 1 + 10, jy + 5.1 + 7.4, 11, 4.2, 0.4)
 
                     Case "2" '発送元
-                        layout.stringLT("TEL." & BlankCheckValue(dtr.Item("company_tel"), TypeS), jx + 1, jy + 5.5, 11, 2.2, 0.3)
-                        layout.stringLT("TEL." & BlankCheckValue(dtr.Item("company_tel"), TypeS), jx + 1, jy + 4.3 + 7.4, 11, 2.2, 0.2)
-                        layout.stringLT("TEL." & BlankCheckValue(dtr.Item("company_tel"), TypeS), jx + 1 + 10, jy + 4.2 + 7.4, 11, 2.2, 0.2)
+                        layout.stringLT("TEL." & BlankCheckValue(dtr.Item("company_tel"), TypeS.Str), jx + 1, jy + 5.5, 11, 2.2, 0.3)
+                        layout.stringLT("TEL." & BlankCheckValue(dtr.Item("company_tel"), TypeS.Str), jx + 1, jy + 4.3 + 7.4, 11, 2.2, 0.2)
+                        layout.stringLT("TEL." & BlankCheckValue(dtr.Item("company_tel"), TypeS.Str), jx + 1 + 10, jy + 4.2 + 7.4, 11, 2.2, 0.2)
                         ' zip
-                        If BlankCheckValue(dtr.Item("company_zip"), TypeS) = "" Then
+                        If BlankCheckValue(dtr.Item("company_zip"), TypeS.Str) = "" Then
                             soTEL = ""
                         Else
-                            soTEL = "〒" & Mid(BlankCheckValue(dtr.Item("company_zip"), TypeS), 1, 3) & "-" & Mid(BlankCheckValue(dtr.Item("company_zip"), TypeS), 4)
+                            soTEL = "〒" & Mid(BlankCheckValue(dtr.Item("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dtr.Item("company_zip"), TypeS.Str), 4)
                         End If
                         layout.stringLT(soTEL, jx + 3.5, jy + 5.5, 11, 1.2, 0.3)
                         layout.stringLT(soTEL, jx + 3.5, jy + 4.3 + 7.4, 11, 1.2, 0.2)
                         layout.stringLT(soTEL, jx + 3.5 + 10, jy + 4.2 + 7.4, 11, 1.2, 0.2)
                         'ADD 
-                        soTEL = BlankCheckValue(dtr.Item("company_add1"), TypeS)
-                        If BlankCheckValue(dtr.Item("company_add2"), TypeS).ToString <> "" Then
-                            soTEL = soTEL & vbCrLf & BlankCheckValue(dtr.Item("company_add2"), TypeS)
+                        soTEL = BlankCheckValue(dtr.Item("company_add1"), TypeS.Str)
+                        If BlankCheckValue(dtr.Item("company_add2"), TypeS.Str).ToString <> "" Then
+                            soTEL = soTEL & vbCrLf & BlankCheckValue(dtr.Item("company_add2"), TypeS.Str)
                         End If
                         ' In the company branch, company_name plays the part that irai_name2 plays
                         ' for a customer sender.
-                        If BlankCheckValue(dtr.Item("company_name"), TypeS).ToString <> "" Then
+                        If BlankCheckValue(dtr.Item("company_name"), TypeS.Str).ToString <> "" Then
                             layout.stringLT(soTEL, jx + 1, jy + 5.8, 11, 3.8, 0.6)
                             layout.stringLT(soTEL, jx + 1, jy + 4.5 + 7.4, 10, 3.8, 0.4)
                             layout.stringLT(soTEL, jx + 1 + 10, jy + 4.4 + 7.4, 10, 4.2, 0.4)
@@ -545,12 +545,12 @@ Public Class Cpt_A5_inkjet_tyaku
                             layout.stringLT(soTEL, jx + 1 + 10, jy + 4.4 + 7.4, 10, 4.2, 0.5)
                         End If
 
-                        soTEL = BlankCheckValue(dtr.Item("company_name"), TypeS)
+                        soTEL = BlankCheckValue(dtr.Item("company_name"), TypeS.Str)
                         layout.stringLT(soTEL, jx + 1, jy + 6.4, 11, 7.2, 0.3)
                         layout.stringLT(soTEL, jx + 1, jy + 4.9 + 7.4, 11, 3.8, 0.3)
                         layout.stringLT(soTEL, jx + 1 + 10, jy + 4.8 + 7.4, 11, 4.2, 0.3)
 
-                        soTEL = BlankCheckValue(dtr.Item("daihyo_name"), TypeS) + " "
+                        soTEL = BlankCheckValue(dtr.Item("daihyo_name"), TypeS.Str) + " "
                         layout.stringLT(soTEL, jx + 1, jy + 6.7, 11, 7.2, 0.5)
                         layout.stringLT(soTEL, jx + 1, jy + 5.2 + 7.4, 11, 3.8, 0.4)
                         layout.stringLT(soTEL, jx + 1 + 10, jy + 5.1 + 7.4, 11, 4.2, 0.4)
@@ -558,24 +558,24 @@ Public Class Cpt_A5_inkjet_tyaku
                     Case Else
                 End Select
             Else
-                layout.stringLT("TEL." & BlankCheckValue(dtr.Item("irai_tel"), TypeS), jx + 1, jy + 5.5, 11, 2.2, 0.3)
-                layout.stringLT("TEL." & BlankCheckValue(dtr.Item("irai_tel"), TypeS), jx + 1, jy + 4.3 + 7.4, 11, 2.2, 0.2)
-                layout.stringLT("TEL." & BlankCheckValue(dtr.Item("irai_tel"), TypeS), jx + 1 + 10, jy + 4.2 + 7.4, 11, 2.2, 0.2)
+                layout.stringLT("TEL." & BlankCheckValue(dtr.Item("irai_tel"), TypeS.Str), jx + 1, jy + 5.5, 11, 2.2, 0.3)
+                layout.stringLT("TEL." & BlankCheckValue(dtr.Item("irai_tel"), TypeS.Str), jx + 1, jy + 4.3 + 7.4, 11, 2.2, 0.2)
+                layout.stringLT("TEL." & BlankCheckValue(dtr.Item("irai_tel"), TypeS.Str), jx + 1 + 10, jy + 4.2 + 7.4, 11, 2.2, 0.2)
                 ' zip
-                If BlankCheckValue(dtr.Item("irai_zip"), TypeS) = "" Then
+                If BlankCheckValue(dtr.Item("irai_zip"), TypeS.Str) = "" Then
                     soTEL = ""
                 Else
-                    soTEL = "〒" & Mid(BlankCheckValue(dtr.Item("irai_zip"), TypeS), 1, 3) & "-" & Mid(BlankCheckValue(dtr.Item("irai_zip"), TypeS), 4)
+                    soTEL = "〒" & Mid(BlankCheckValue(dtr.Item("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dtr.Item("irai_zip"), TypeS.Str), 4)
                 End If
                 layout.stringLT(soTEL, jx + 3.5, jy + 5.5, 11, 1.2, 0.3)
                 layout.stringLT(soTEL, jx + 3.5, jy + 4.3 + 7.4, 11, 1.2, 0.2)
                 layout.stringLT(soTEL, jx + 3.5 + 10, jy + 4.2 + 7.4, 11, 1.2, 0.2)
                 'ADD 
-                soTEL = BlankCheckValue(dtr.Item("irai_add1"), TypeS)
-                If BlankCheckValue(dtr.Item("irai_add2"), TypeS) <> "" Then
-                    soTEL = soTEL & vbCrLf & BlankCheckValue(dtr.Item("irai_add2"), TypeS)
+                soTEL = BlankCheckValue(dtr.Item("irai_add1"), TypeS.Str)
+                If BlankCheckValue(dtr.Item("irai_add2"), TypeS.Str) <> "" Then
+                    soTEL = soTEL & vbCrLf & BlankCheckValue(dtr.Item("irai_add2"), TypeS.Str)
                 End If
-                If BlankCheckValue(dtr.Item("irai_name2"), TypeS).ToString <> "" Then
+                If BlankCheckValue(dtr.Item("irai_name2"), TypeS.Str).ToString <> "" Then
                     layout.stringLT(soTEL, jx + 1, jy + 5.8, 11, 3.8, 0.6)
                     layout.stringLT(soTEL, jx + 1, jy + 4.5 + 7.4, 10, 3.8, 0.4)
                     layout.stringLT(soTEL, jx + 1 + 10, jy + 4.4 + 7.4, 10, 4.2, 0.4)
@@ -585,13 +585,13 @@ Public Class Cpt_A5_inkjet_tyaku
                     layout.stringLT(soTEL, jx + 1 + 10, jy + 4.4 + 7.4, 10, 4.2, 0.5)
                 End If
 
-                soTEL = BlankCheckValue(dtr.Item("irai_name2"), TypeS)
+                soTEL = BlankCheckValue(dtr.Item("irai_name2"), TypeS.Str)
                 layout.stringLT(soTEL, jx + 1, jy + 6.4, 11, 7.2, 0.3)
                 layout.stringLT(soTEL, jx + 1, jy + 4.9 + 7.4, 11, 3.8, 0.3)
                 layout.stringLT(soTEL, jx + 1 + 10, jy + 4.8 + 7.4, 11, 4.2, 0.3)
 
-                soTEL = BlankCheckValue(dtr.Item("irai_name"), TypeS) + " "
-                Select Case BlankCheckValue(dtr.Item("irai_keisyo"), TypeS)
+                soTEL = BlankCheckValue(dtr.Item("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(dtr.Item("irai_keisyo"), TypeS.Str)
                     Case "001"
                         soTEL = soTEL + "様"
                     Case "002"
@@ -613,9 +613,9 @@ Public Class Cpt_A5_inkjet_tyaku
                 ' The quantity is appended as " × n" only when it is non-zero, so "name" with 3
                 ' gives "name × 3".
                 soTEL = BlankCheckValue( _
-                    BlankCheckValue(dtr.Item("syohin_name1"), TypeS) _
+                    BlankCheckValue(dtr.Item("syohin_name1"), TypeS.Str) _
                     & IIf(BlankCheckValue(dtr.Item("Syohin_su1"), TypeM) = 0, "", " × " + BlankCheckValue(dtr.Item("Syohin_su1"), TypeM).ToString) _
-                    , TypeS)
+                    , TypeS.Str)
             End If
             If dtr.Item("print_flg2").ToString = "1" Then
                 ' Line breaks go only between entries that are actually printed, so skipped
@@ -624,18 +624,18 @@ Public Class Cpt_A5_inkjet_tyaku
                     soTEL = soTEL + vbCrLf
                 End If
                 soTEL = soTEL + BlankCheckValue( _
-                    BlankCheckValue(dtr.Item("syohin_name2"), TypeS) _
+                    BlankCheckValue(dtr.Item("syohin_name2"), TypeS.Str) _
                     & IIf(BlankCheckValue(dtr.Item("Syohin_su2"), TypeM) = 0, "", " × " + BlankCheckValue(dtr.Item("Syohin_su2"), TypeM).ToString) _
-                    , TypeS)
+                    , TypeS.Str)
             End If
             If dtr.Item("print_flg3").ToString = "1" Then
                 If soTEL <> "" Then
                     soTEL = soTEL + vbCrLf
                 End If
                 soTEL = soTEL + BlankCheckValue( _
-                    BlankCheckValue(dtr.Item("syohin_name3"), TypeS) _
+                    BlankCheckValue(dtr.Item("syohin_name3"), TypeS.Str) _
                     & IIf(BlankCheckValue(dtr.Item("Syohin_su3"), TypeM) = 0, "", " × " + BlankCheckValue(dtr.Item("Syohin_su3"), TypeM).ToString) _
-                    , TypeS)
+                    , TypeS.Str)
             End If
             layout.stringLT(soTEL, jx + 1, jy + 7.1, 10, 10, 0.6)
             layout.stringLT(soTEL, jx + 1, jy + 5.5 + 7.4, 10, 3.8, 0.6)
@@ -643,16 +643,16 @@ Public Class Cpt_A5_inkjet_tyaku
             '            tekiyo
             soTEL = ""
             If dtr.Item("tekiyo_print_kbn").ToString = "1" Then
-                soTEL = BlankCheckValue(dtr.Item("tekiyo"), TypeS)
+                soTEL = BlankCheckValue(dtr.Item("tekiyo"), TypeS.Str)
                 layout.stringLT(soTEL, jx + 1, jy + 7.7, 10, 2.6, 0.6)
             End If
             soTEL = ""
             If dtr.Item("nosi_print_kbn").ToString = "1" Then
-                soTEL = BlankCheckValue(dtr.Item("nosi"), TypeS)
+                soTEL = BlankCheckValue(dtr.Item("nosi"), TypeS.Str)
                 layout.stringLT(soTEL, jx + 1, jy + 8.2, 10, 2.6, 0.6)
             End If
             'toiawase
-            Dim toiawase As String = BlankCheckValue(dtr.Item("toiawase"), TypeS)
+            Dim toiawase As String = BlankCheckValue(dtr.Item("toiawase"), TypeS.Str)
             ' The tracking number is printed in 4-4-4 groups, so it needs at least 12 characters.
             ' For example, "111111111111" becomes "1111-1111-1111".
             If toiawase <> "" Then
@@ -679,35 +679,35 @@ Public Class Cpt_A5_inkjet_tyaku
                 ' PadLeft(4) keeps Substring(2, 2) from failing on short or empty years. For
                 ' example, "2024" gives "24" and "" gives two spaces.
                 layout.stringLT( _
-                    BlankCheckValue(dtr.Item("ukedt_yy"), TypeS).ToString.PadLeft(4, " "c).Substring(2, 2) _
+                    BlankCheckValue(dtr.Item("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2) _
                     , jx + 6.4, jy + 2.2, 11, 0.4, 0.5)
                 ' Month and day are padded to two characters, so "3" prints as " 3" and lines up
                 ' with two-digit values.
                 layout.stringLT( _
-                    BlankCheckValue(dtr.Item("ukedt_mm"), TypeS).ToString.PadLeft(2, " "c) _
+                    BlankCheckValue(dtr.Item("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c) _
                     , jx + 7.8, jy + 2.2, 11, 0.4, 0.5)
                 layout.stringLT( _
-                    BlankCheckValue(dtr.Item("ukedt_dd"), TypeS).ToString.PadLeft(2, " "c) _
+                    BlankCheckValue(dtr.Item("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c) _
                     , jx + 8.8, jy + 2.2, 11, 0.4, 0.5)
 
                 layout.stringLT( _
-                    BlankCheckValue(dtr.Item("ukedt_yy"), TypeS).ToString.PadLeft(4, " "c).Substring(2, 2) _
+                    BlankCheckValue(dtr.Item("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2) _
                     , jx + 6.4, jy + 2.35 + 7.9, 11, 0.4, 0.5)
                 layout.stringLT( _
-                    BlankCheckValue(dtr.Item("ukedt_mm"), TypeS).ToString.PadLeft(2, " "c) _
+                    BlankCheckValue(dtr.Item("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c) _
                     , jx + 7.8, jy + 2.35 + 7.9, 11, 0.4, 0.5)
                 layout.stringLT( _
-                    BlankCheckValue(dtr.Item("ukedt_dd"), TypeS).ToString.PadLeft(2, " "c) _
+                    BlankCheckValue(dtr.Item("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c) _
                     , jx + 8.8, jy + 2.35 + 7.9, 11, 0.4, 0.5)
 
                 layout.stringLT( _
-                    BlankCheckValue(dtr.Item("ukedt_yy"), TypeS).ToString.PadLeft(4, " "c).Substring(2, 2) _
+                    BlankCheckValue(dtr.Item("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2) _
                     , (jx + 6.9) + 10, jy + 2.4 + 7.9, 11, 0.4, 0.5)
                 layout.stringLT( _
-                    BlankCheckValue(dtr.Item("ukedt_mm"), TypeS).ToString.PadLeft(2, " "c) _
+                    BlankCheckValue(dtr.Item("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c) _
                     , (jx + 8.2) + 10, jy + 2.4 + 7.9, 11, 0.4, 0.5)
                 layout.stringLT( _
-                    BlankCheckValue(dtr.Item("ukedt_dd"), TypeS).ToString.PadLeft(2, " "c) _
+                    BlankCheckValue(dtr.Item("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c) _
                     , (jx + 9.3) + 10, jy + 2.4 + 7.9, 11, 0.4, 0.5)
 
             End If
@@ -763,7 +763,7 @@ Public Class Cpt_A5_inkjet_tyaku
             End If
             '            LCD
             soTEL = ""
-            soTEL = BlankCheckValue(dtr.Item("lcd"), TypeS)
+            soTEL = BlankCheckValue(dtr.Item("lcd"), TypeS.Str)
             layout.stringLT(soTEL, jx + 6.4, jy + 5.5, 7, 1, 0.3)
             layout.stringLT(soTEL, jx + 8.8, jy + 13.2, 7, 1, 0.3)
             layout.stringLT(soTEL, jx + 9.2 + 10, jy + 13.2, 7, 1, 0.3)
@@ -778,28 +778,28 @@ Public Class Cpt_A5_inkjet_tyaku
             layout.stringLT(hakkou_dt.Year.ToString.Substring(2, 2) + "年" + hakkou_dt.Month.ToString("00") + "月" + hakkou_dt.Day.ToString("00") + "日迄", jx + 18.8, jy + 5.9, 7, 2.2, 0.4)
 
             'TEL.
-            layout.stringLC("TEL." & BlankCheckValue(dtr.Item("todoke_tel"), TypeS), jx + 11.1, jy + 0.5, 10.5, 6.5, 0.6)
+            layout.stringLC("TEL." & BlankCheckValue(dtr.Item("todoke_tel"), TypeS.Str), jx + 11.1, jy + 0.5, 10.5, 6.5, 0.6)
             soTEL = ""
-            If BlankCheckValue(dtr.Item("todoke_zip"), TypeS) = "" Then
+            If BlankCheckValue(dtr.Item("todoke_zip"), TypeS.Str) = "" Then
                 soTEL = ""
             Else
-                soTEL = "〒" & Mid(BlankCheckValue(dtr.Item("todoke_zip"), TypeS), 1, 3) & "-" & Mid(BlankCheckValue(dtr.Item("todoke_zip"), TypeS), 4)
+                soTEL = "〒" & Mid(BlankCheckValue(dtr.Item("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dtr.Item("todoke_zip"), TypeS.Str), 4)
             End If
             layout.stringLC(soTEL, jx + 11.1, jy + 1, 9.5, 6.5, 0.5)
             soTEL = ""
-            soTEL = BlankCheckValue(dtr.Item("todoke_add1"), TypeS) + vbCrLf + BlankCheckValue(dtr.Item("todoke_add2"), TypeS)
+            soTEL = BlankCheckValue(dtr.Item("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(dtr.Item("todoke_add2"), TypeS.Str)
             ' From here on, the fields are drawn once more on the right half of the label,
             ' starting at x offset 11.1.
             layout.stringLT(soTEL, jx + 11.1, jy + 1.5, 12, 4.1, 1.5)
 
             soTEL = ""
-            soTEL = BlankCheckValue(dtr.Item("todoke_name2"), TypeS)
+            soTEL = BlankCheckValue(dtr.Item("todoke_name2"), TypeS.Str)
             layout.stringLT(soTEL, jx + 11.1, jy + 3, 11, 4.1, 0.8)
 
 
             soTEL = ""
-            soTEL = BlankCheckValue(dtr.Item("todoke_name"), TypeS) + " "
-            Select Case BlankCheckValue(dtr.Item("todoke_keisyo"), TypeS)
+            soTEL = BlankCheckValue(dtr.Item("todoke_name"), TypeS.Str) + " "
+            Select Case BlankCheckValue(dtr.Item("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     soTEL = soTEL + "様"
                 Case "002"
@@ -816,30 +816,30 @@ Public Class Cpt_A5_inkjet_tyaku
             If dtr.Item("irai_id").ToString = dtr.Item("todoke_id").ToString Then
                 Select Case dtr.Item("irai_print_kbn").ToString
                     Case "1" '受取人
-                        layout.stringLT("TEL." & BlankCheckValue(dtr.Item("irai_tel"), TypeS), jx + 11.1, jy + 4.8, 12, 2.2, 0.3)
+                        layout.stringLT("TEL." & BlankCheckValue(dtr.Item("irai_tel"), TypeS.Str), jx + 11.1, jy + 4.8, 12, 2.2, 0.3)
                         ' zip
-                        If BlankCheckValue(dtr.Item("irai_zip"), TypeS) = "" Then
+                        If BlankCheckValue(dtr.Item("irai_zip"), TypeS.Str) = "" Then
                             soTEL = ""
                         Else
-                            soTEL = "〒" & Mid(BlankCheckValue(dtr.Item("irai_zip"), TypeS), 1, 3) & "-" & Mid(BlankCheckValue(dtr.Item("irai_zip"), TypeS), 4)
+                            soTEL = "〒" & Mid(BlankCheckValue(dtr.Item("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dtr.Item("irai_zip"), TypeS.Str), 4)
                         End If
                         layout.stringLT(soTEL, jx + 13.5, jy + 4.8, 12, 1.2, 0.3)
                         'ADD 
-                        soTEL = BlankCheckValue(dtr.Item("irai_add1"), TypeS)
-                        If BlankCheckValue(dtr.Item("irai_add2"), TypeS).ToString <> "" Then
-                            soTEL = soTEL & vbCrLf & BlankCheckValue(dtr.Item("irai_add2"), TypeS)
+                        soTEL = BlankCheckValue(dtr.Item("irai_add1"), TypeS.Str)
+                        If BlankCheckValue(dtr.Item("irai_add2"), TypeS.Str).ToString <> "" Then
+                            soTEL = soTEL & vbCrLf & BlankCheckValue(dtr.Item("irai_add2"), TypeS.Str)
                         End If
-                        If BlankCheckValue(dtr.Item("irai_name2"), TypeS).ToString <> "" Then
+                        If BlankCheckValue(dtr.Item("irai_name2"), TypeS.Str).ToString <> "" Then
                             layout.stringLT(soTEL, jx + 11.1, jy + 5.1, 10, 4.1, 0.7)
                         Else
                             layout.stringLT(soTEL, jx + 11.1, jy + 5.1, 10, 4.1, 1.1)
                         End If
 
-                        soTEL = BlankCheckValue(dtr.Item("irai_name2"), TypeS)
+                        soTEL = BlankCheckValue(dtr.Item("irai_name2"), TypeS.Str)
                         layout.stringLT(soTEL, jx + 11.1, jy + 5.8, 11, 4.1, 0.5)
 
-                        soTEL = BlankCheckValue(dtr.Item("irai_name"), TypeS) + " "
-                        Select Case BlankCheckValue(dtr.Item("irai_keisyo"), TypeS)
+                        soTEL = BlankCheckValue(dtr.Item("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(dtr.Item("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 soTEL = soTEL + "様"
                             Case "002"
@@ -851,57 +851,57 @@ Public Class Cpt_A5_inkjet_tyaku
                         End Select
                         layout.stringLT(soTEL, jx + 11.1, jy + 6.3, 12, 5, 0.6)
                     Case "2" '発送元
-                        layout.stringLT("TEL." & BlankCheckValue(dtr.Item("company_tel"), TypeS), jx + 11.1, jy + 4.8, 12, 2.2, 0.3)
+                        layout.stringLT("TEL." & BlankCheckValue(dtr.Item("company_tel"), TypeS.Str), jx + 11.1, jy + 4.8, 12, 2.2, 0.3)
                         ' zip
-                        If BlankCheckValue(dtr.Item("company_zip"), TypeS) = "" Then
+                        If BlankCheckValue(dtr.Item("company_zip"), TypeS.Str) = "" Then
                             soTEL = ""
                         Else
-                            soTEL = "〒" & Mid(BlankCheckValue(dtr.Item("company_zip"), TypeS), 1, 3) & "-" & Mid(BlankCheckValue(dtr.Item("company_zip"), TypeS), 4)
+                            soTEL = "〒" & Mid(BlankCheckValue(dtr.Item("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dtr.Item("company_zip"), TypeS.Str), 4)
                         End If
                         layout.stringLT(soTEL, jx + 13.5, jy + 4.8, 12, 1.2, 0.3)
                         'ADD 
-                        soTEL = BlankCheckValue(dtr.Item("company_add1"), TypeS)
-                        If BlankCheckValue(dtr.Item("company_add2"), TypeS).ToString <> "" Then
-                            soTEL = soTEL & vbCrLf & BlankCheckValue(dtr.Item("company_add2"), TypeS)
+                        soTEL = BlankCheckValue(dtr.Item("company_add1"), TypeS.Str)
+                        If BlankCheckValue(dtr.Item("company_add2"), TypeS.Str).ToString <> "" Then
+                            soTEL = soTEL & vbCrLf & BlankCheckValue(dtr.Item("company_add2"), TypeS.Str)
                         End If
-                        If BlankCheckValue(dtr.Item("company_name"), TypeS).ToString <> "" Then
+                        If BlankCheckValue(dtr.Item("company_name"), TypeS.Str).ToString <> "" Then
                             layout.stringLT(soTEL, jx + 11.1, jy + 5.1, 10, 4.1, 0.7)
                         Else
                             layout.stringLT(soTEL, jx + 11.1, jy + 5.1, 10, 4.1, 1.1)
                         End If
 
-                        soTEL = BlankCheckValue(dtr.Item("company_name"), TypeS)
+                        soTEL = BlankCheckValue(dtr.Item("company_name"), TypeS.Str)
                         layout.stringLT(soTEL, jx + 11.1, jy + 5.8, 11, 4.1, 0.5)
 
-                        soTEL = BlankCheckValue(dtr.Item("daihyo_name"), TypeS) + " "
+                        soTEL = BlankCheckValue(dtr.Item("daihyo_name"), TypeS.Str) + " "
                         layout.stringLT(soTEL, jx + 11.1, jy + 6.3, 12, 5, 0.6)
                     Case Else
                 End Select
             Else
-                layout.stringLT("TEL." & BlankCheckValue(dtr.Item("irai_tel"), TypeS), jx + 11.1, jy + 4.8, 12, 2.2, 0.3)
+                layout.stringLT("TEL." & BlankCheckValue(dtr.Item("irai_tel"), TypeS.Str), jx + 11.1, jy + 4.8, 12, 2.2, 0.3)
                 ' zip
-                If BlankCheckValue(dtr.Item("irai_zip"), TypeS) = "" Then
+                If BlankCheckValue(dtr.Item("irai_zip"), TypeS.Str) = "" Then
                     soTEL = ""
                 Else
-                    soTEL = "〒" & Mid(BlankCheckValue(dtr.Item("irai_zip"), TypeS), 1, 3) & "-" & Mid(BlankCheckValue(dtr.Item("irai_zip"), TypeS), 4)
+                    soTEL = "〒" & Mid(BlankCheckValue(dtr.Item("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(dtr.Item("irai_zip"), TypeS.Str), 4)
                 End If
                 layout.stringLT(soTEL, jx + 13.5, jy + 4.8, 12, 1.2, 0.3)
                 'ADD 
-                soTEL = BlankCheckValue(dtr.Item("irai_add1"), TypeS)
-                If BlankCheckValue(dtr.Item("irai_add2"), TypeS).ToString <> "" Then
-                    soTEL = soTEL & vbCrLf & BlankCheckValue(dtr.Item("irai_add2"), TypeS)
+                soTEL = BlankCheckValue(dtr.Item("irai_add1"), TypeS.Str)
+                If BlankCheckValue(dtr.Item("irai_add2"), TypeS.Str).ToString <> "" Then
+                    soTEL = soTEL & vbCrLf & BlankCheckValue(dtr.Item("irai_add2"), TypeS.Str)
                 End If
-                If BlankCheckValue(dtr.Item("irai_name2"), TypeS).ToString <> "" Then
+                If BlankCheckValue(dtr.Item("irai_name2"), TypeS.Str).ToString <> "" Then
                     layout.stringLT(soTEL, jx + 11.1, jy + 5.1, 10, 4.1, 0.7)
                 Else
                     layout.stringLT(soTEL, jx + 11.1, jy + 5.1, 10, 4.1, 1.1)
                 End If
 
-                soTEL = BlankCheckValue(dtr.Item("irai_name2"), TypeS)
+                soTEL = BlankCheckValue(dtr.Item("irai_name2"), TypeS.Str)
                 layout.stringLT(soTEL, jx + 11.1, jy + 5.8, 11, 4.1, 0.5)
 
-                soTEL = BlankCheckValue(dtr.Item("irai_name"), TypeS) + " "
-                Select Case BlankCheckValue(dtr.Item("irai_keisyo"), TypeS)
+                soTEL = BlankCheckValue(dtr.Item("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(dtr.Item("irai_keisyo"), TypeS.Str)
                     Case "001"
                         soTEL = soTEL + "様"
                     Case "002"
@@ -917,40 +917,40 @@ Public Class Cpt_A5_inkjet_tyaku
             soTEL = ""
             If dtr.Item("print_flg1").ToString = "1" Then
                 soTEL = BlankCheckValue( _
-                    BlankCheckValue(dtr.Item("syohin_name1"), TypeS) _
+                    BlankCheckValue(dtr.Item("syohin_name1"), TypeS.Str) _
                     & IIf(BlankCheckValue(dtr.Item("Syohin_su1"), TypeM) = 0, "", " × " + BlankCheckValue(dtr.Item("Syohin_su1"), TypeM).ToString) _
-                    , TypeS)
+                    , TypeS.Str)
             End If
             If dtr.Item("print_flg2").ToString = "1" Then
                 If soTEL <> "" Then
                     soTEL = soTEL + vbCrLf
                 End If
                 soTEL = soTEL + BlankCheckValue( _
-                    BlankCheckValue(dtr.Item("syohin_name2"), TypeS) _
+                    BlankCheckValue(dtr.Item("syohin_name2"), TypeS.Str) _
                     & IIf(BlankCheckValue(dtr.Item("Syohin_su2"), TypeM) = 0, "", " × " + BlankCheckValue(dtr.Item("Syohin_su2"), TypeM).ToString) _
-                    , TypeS)
+                    , TypeS.Str)
             End If
             If dtr.Item("print_flg3").ToString = "1" Then
                 If soTEL <> "" Then
                     soTEL = soTEL + vbCrLf
                 End If
                 soTEL = soTEL + BlankCheckValue( _
-                    BlankCheckValue(dtr.Item("syohin_name3"), TypeS) _
+                    BlankCheckValue(dtr.Item("syohin_name3"), TypeS.Str) _
                     & IIf(BlankCheckValue(dtr.Item("Syohin_su3"), TypeM) = 0, "", " × " + BlankCheckValue(dtr.Item("Syohin_su3"), TypeM).ToString) _
-                    , TypeS)
+                    , TypeS.Str)
             End If
             layout.stringLT(soTEL, jx + 11.1, jy + 6.8, 8, 5.6, 0.6)
 
             '            tekiyo
             soTEL = ""
             If dtr.Item("tekiyo_print_kbn").ToString = "1" Then
-                soTEL = BlankCheckValue(dtr.Item("tekiyo"), TypeS)
+                soTEL = BlankCheckValue(dtr.Item("tekiyo"), TypeS.Str)
             End If
 
             ' On the right half, the note and the noshi text share one line separated by a space.
             ' When only the noshi is printed, the line starts with that space.
             If dtr.Item("nosi_print_kbn").ToString = "1" Then
-                soTEL = soTEL + " " + BlankCheckValue(dtr.Item("nosi"), TypeS)
+                soTEL = soTEL + " " + BlankCheckValue(dtr.Item("nosi"), TypeS.Str)
             End If
             layout.stringLT(soTEL, jx + 11.1, jy + 7.4, 8, 5.6, 0.3)
 
@@ -975,13 +975,13 @@ Public Class Cpt_A5_inkjet_tyaku
             '            ukedt
             If dtr.Item("ukedt_print_kbn").ToString = "1" Then
                 layout.stringLT( _
-                    BlankCheckValue(dtr.Item("ukedt_yy"), TypeS).ToString.PadLeft(4, " "c).Substring(2, 2) _
+                    BlankCheckValue(dtr.Item("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2) _
                     , jx + 16.9, jy + 1.1, 11, 0.4, 0.5)
                 layout.stringLT( _
-                    BlankCheckValue(dtr.Item("ukedt_mm"), TypeS).ToString.PadLeft(2, " "c) _
+                    BlankCheckValue(dtr.Item("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c) _
                     , jx + 18.2, jy + 1.1, 11, 0.4, 0.5)
                 layout.stringLT( _
-                    BlankCheckValue(dtr.Item("ukedt_dd"), TypeS).ToString.PadLeft(2, " "c) _
+                    BlankCheckValue(dtr.Item("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c) _
                     , jx + 19.3, jy + 1.1, 11, 0.4, 0.5)
             End If
 
@@ -1016,7 +1016,7 @@ Public Class Cpt_A5_inkjet_tyaku
             End If
             '            LCD
             soTEL = ""
-            soTEL = BlankCheckValue(dtr.Item("lcd"), TypeS)
+            soTEL = BlankCheckValue(dtr.Item("lcd"), TypeS.Str)
             layout.stringLT(soTEL, jx + 19.35, jy + 2.4, 7, 1, 0.3)
             layout.stringLT("0120-01-9625", jx + 12.2, jy + 7.95, 8, 2.2, 0.4)
             '            fix print data

@@ -182,18 +182,18 @@ Public Class Cpt_A5_laser_b2w
                 rds.ReadXml(My.Application.Info.DirectoryPath & "\fixb2print.xml")
                 If rds.Tables.Count > 0 Then
                     For Each r As DataRow In rds.Tables(0).Rows
-                        If BlankCheckValue(r("prtno"), TypeS).ToString = "151" Then
+                        If BlankCheckValue(r("prtno"), TypeS.Str).ToString = "151" Then
                             Dim s(9) As String
-                            s(0) = BlankCheckValue(r("prtno"), TypeS).ToString
-                            s(1) = BlankCheckValue(r("x"), TypeS).ToString
-                            s(2) = BlankCheckValue(r("y"), TypeS).ToString
-                            s(3) = BlankCheckValue(r("x1"), TypeS).ToString
-                            s(4) = BlankCheckValue(r("y1"), TypeS).ToString
-                            s(5) = BlankCheckValue(r("wid"), TypeS).ToString
-                            s(6) = BlankCheckValue(r("heig"), TypeS).ToString
-                            s(7) = BlankCheckValue(r("syurui"), TypeS).ToString
-                            s(8) = BlankCheckValue(r("moji"), TypeS).ToString
-                            s(9) = BlankCheckValue(r("mojisize"), TypeS).ToString
+                            s(0) = BlankCheckValue(r("prtno"), TypeS.Str).ToString
+                            s(1) = BlankCheckValue(r("x"), TypeS.Str).ToString
+                            s(2) = BlankCheckValue(r("y"), TypeS.Str).ToString
+                            s(3) = BlankCheckValue(r("x1"), TypeS.Str).ToString
+                            s(4) = BlankCheckValue(r("y1"), TypeS.Str).ToString
+                            s(5) = BlankCheckValue(r("wid"), TypeS.Str).ToString
+                            s(6) = BlankCheckValue(r("heig"), TypeS.Str).ToString
+                            s(7) = BlankCheckValue(r("syurui"), TypeS.Str).ToString
+                            s(8) = BlankCheckValue(r("moji"), TypeS.Str).ToString
+                            s(9) = BlankCheckValue(r("mojisize"), TypeS.Str).ToString
                             fixprintdata.Add(s)
                         End If
                     Next
@@ -252,30 +252,30 @@ Public Class Cpt_A5_laser_b2w
         For rec_idx As Integer = key To ds.Tables(0).Rows.Count - 1
             Dim r_data As DataRow = ds.Tables(0).Rows(rec_idx)
 
-            If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Then
+            If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Then
                 DrawAndDispose(e.Graphics, My.Resources.FrameShukkaMotoInfoRightLaser, Convert.ToSingle(after_sx * 10 + leftmargin) + 112.5F, Convert.ToSingle(after_sy * 10 + topmargin - 4 + 95), 90, 48)
-                If BlankCheckValue(r_data("company_name"), TypeS).ToString <> "" Then
-                    list.stringLT(BlankCheckValue(r_data("company_name"), TypeS).ToString, after_sx + 13.2, after_sy + 10, 12, 4, 0.7)
+                If BlankCheckValue(r_data("company_name"), TypeS.Str).ToString <> "" Then
+                    list.stringLT(BlankCheckValue(r_data("company_name"), TypeS.Str).ToString, after_sx + 13.2, after_sy + 10, 12, 4, 0.7)
                 Else
-                    list.stringLT(BlankCheckValue(r_data("daihyo_name"), TypeS).ToString, after_sx + 13.2, after_sy + 10, 12, 4, 0.7)
+                    list.stringLT(BlankCheckValue(r_data("daihyo_name"), TypeS.Str).ToString, after_sx + 13.2, after_sy + 10, 12, 4, 0.7)
                 End If
-                list.stringLT(BlankCheckValue(r_data("company_add1"), TypeS).ToString & vbCrLf & BlankCheckValue(r_data("company_add2"), TypeS).ToString, after_sx + 13.2, after_sy + 10.8, 12, 5, 1.5)
-                list.stringLT(BlankCheckValue(r_data("company_tel"), TypeS).ToString, after_sx + 13.2, after_sy + 11.9, 12, 4, 0.7)
-                If BlankCheckValue(r_data("ukeno_print_kbn"), TypeS).ToString = "1" Then
-                    list.stringLT("受付№:" & BlankCheckValue(r_data("Denno"), TypeS) & "-" & BlankCheckValue(r_data("sort_no"), TypeS), after_sx + 13.2, after_sy + 12.6, 7, 2.8, 0.4)
+                list.stringLT(BlankCheckValue(r_data("company_add1"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(r_data("company_add2"), TypeS.Str).ToString, after_sx + 13.2, after_sy + 10.8, 12, 5, 1.5)
+                list.stringLT(BlankCheckValue(r_data("company_tel"), TypeS.Str).ToString, after_sx + 13.2, after_sy + 11.9, 12, 4, 0.7)
+                If BlankCheckValue(r_data("ukeno_print_kbn"), TypeS.Str).ToString = "1" Then
+                    list.stringLT("受付№:" & BlankCheckValue(r_data("Denno"), TypeS.Str) & "-" & BlankCheckValue(r_data("sort_no"), TypeS.Str), after_sx + 13.2, after_sy + 12.6, 7, 2.8, 0.4)
                 End If
             Else
                 If kakunin_s = "on" Then
                     '確認票モード
-                    Dim toiawase_k As String = BlankCheckValue(r_data("toiawase"), TypeS)
+                    Dim toiawase_k As String = BlankCheckValue(r_data("toiawase"), TypeS.Str)
                     If toiawase_k <> "" Then
                         list.stringLT("発送元確認票", after_sx + 11.5, after_sy + 9.5, 11, 2.3, 0.4)
-                        list.stringLT("受付№:" & BlankCheckValue(r_data("Denno"), TypeS) & "-" & BlankCheckValue(r_data("sort_no"), TypeS), after_sx + 14, after_sy + 9.55, 7, 2.8, 0.4)
+                        list.stringLT("受付№:" & BlankCheckValue(r_data("Denno"), TypeS.Str) & "-" & BlankCheckValue(r_data("sort_no"), TypeS.Str), after_sx + 14, after_sy + 9.55, 7, 2.8, 0.4)
                         list.stringLT("問合せ№:" & toiawase_k.Substring(0, 4) & "-" &
                         toiawase_k.Substring(4, 4) & "-" &
                         toiawase_k.Substring(8, 4), after_sx + 16.6, after_sy + 9.55, 7, 4, 0.4)
                         list.stringLT("メモ:", after_sx + 11.5, after_sy + 10.05, 11, 2.3, 0.4)
-                        list.stringLT(BlankCheckValue(r_data("tekiyo"), TypeS), after_sx + 12.5, after_sy + 10.05, 11, 7.5, 1)
+                        list.stringLT(BlankCheckValue(r_data("tekiyo"), TypeS.Str), after_sx + 12.5, after_sy + 10.05, 11, 7.5, 1)
 
 
                         Dim brc As GrapeCity.Win.BarCode.GcBarCode = New GrapeCity.Win.BarCode.GcBarCode
@@ -300,8 +300,8 @@ Public Class Cpt_A5_laser_b2w
                         list.line(after_sx + 20, after_sy + 12.4, after_sx + 20, after_sy + 13.9, 0.1)
                         list.stringLT("ご依頼主:", after_sx + 11.5, after_sy + 12.4, 6, 2.3, 0.3)
                         Dim keisyo As String = ""
-                        keisyo = BlankCheckValue(r_data("irai_name"), TypeS) + " "
-                        Select Case BlankCheckValue(r_data("irai_keisyo"), TypeS)
+                        keisyo = BlankCheckValue(r_data("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(r_data("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 keisyo += "様"
                             Case "002"
@@ -315,8 +315,8 @@ Public Class Cpt_A5_laser_b2w
 
                         list.stringLT("お届け先:", after_sx + 11.5, after_sy + 13, 6, 2.3, 0.4)
                         keisyo = ""
-                        keisyo = BlankCheckValue(r_data("todoke_name"), TypeS) + " "
-                        Select Case BlankCheckValue(r_data("todoke_keisyo"), TypeS)
+                        keisyo = BlankCheckValue(r_data("todoke_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(r_data("todoke_keisyo"), TypeS.Str)
                             Case "001"
                                 keisyo += "様"
                             Case "002"
@@ -338,7 +338,7 @@ Public Class Cpt_A5_laser_b2w
 
             '区分マーク
             Dim siwake As String
-            If BlankCheckValue(r_data("siwake_cd").ToString, TypeS) = "" Then
+            If BlankCheckValue(r_data("siwake_cd").ToString, TypeS.Str) = "" Then
                 siwake = ""
             Else
                 siwake = r_data("siwake_cd").ToString.Substring(1, 6)
@@ -374,52 +374,52 @@ Public Class Cpt_A5_laser_b2w
             End If
 
             Dim string_w As String = ""
-            list.stringLT("TEL." + BlankCheckValue(r_data("todoke_tel"), TypeS), after_sx + 1.6, after_sy + 1.7, 12, 3.5, 0.5)
+            list.stringLT("TEL." + BlankCheckValue(r_data("todoke_tel"), TypeS.Str), after_sx + 1.6, after_sy + 1.7, 12, 3.5, 0.5)
             '複式伝票時の再印字用
-            list.stringLT("TEL." + BlankCheckValue(r_data("todoke_tel"), TypeS), after_sx + 1.6, after_sy + 1.7 + 7.9, 10, 3.5, 0.5)
+            list.stringLT("TEL." + BlankCheckValue(r_data("todoke_tel"), TypeS.Str), after_sx + 1.6, after_sy + 1.7 + 7.9, 10, 3.5, 0.5)
 
-            If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+            If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
             Else
-                list.stringLT("TEL." + BlankCheckValue(r_data("todoke_tel"), TypeS), after_sx + 1.6 + 10, after_sy + 1.7 + 7.9, 10, 3.5, 0.5)
+                list.stringLT("TEL." + BlankCheckValue(r_data("todoke_tel"), TypeS.Str), after_sx + 1.6 + 10, after_sy + 1.7 + 7.9, 10, 3.5, 0.5)
             End If
-            If BlankCheckValue(r_data("todoke_zip"), TypeS) = "" Then
+            If BlankCheckValue(r_data("todoke_zip"), TypeS.Str) = "" Then
                 string_w = ""
             Else
-                string_w = "〒" + Mid(BlankCheckValue(r_data("todoke_zip"), TypeS), 1, 3) & "-" & Mid(BlankCheckValue(r_data("todoke_zip"), TypeS), 4)
+                string_w = "〒" + Mid(BlankCheckValue(r_data("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(r_data("todoke_zip"), TypeS.Str), 4)
 
             End If
             list.stringLT(string_w, after_sx + 5.7, after_sy + 1.7, 12, 2, 0.5)
             list.stringLT(string_w, after_sx + 5.7, after_sy + 1.7 + 7.9, 10, 2, 0.5)
 
-            If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+            If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
             Else
                 list.stringLT(string_w, after_sx + 5.7 + 9.3, after_sy + 1.7 + 7.9, 10, 2, 0.5)
             End If
 
-            string_w = BlankCheckValue(r_data("todoke_add1"), TypeS) + vbCrLf + BlankCheckValue(r_data("todoke_add2"), TypeS)
+            string_w = BlankCheckValue(r_data("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(r_data("todoke_add2"), TypeS.Str)
             list.stringLT(string_w, after_sx + 1.6, after_sy + 2.1, 12, 7, 1)
             list.stringLT(string_w, after_sx + 1.6, after_sy + 2.1 + 7.9, 10, 7, 0.8)
 
-            If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+            If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
             Else
                 list.stringLT(string_w, after_sx + 1.6 + 10, after_sy + 2.1 + 7.9, 10, 6, 0.8)
             End If
 
-            string_w = BlankCheckValue(r_data("todoke_name2"), TypeS)
+            string_w = BlankCheckValue(r_data("todoke_name2"), TypeS.Str)
             list.stringLT(string_w, after_sx + 1.6, after_sy + 3.1, 11, 7, 0.5)
             list.stringLT(string_w, after_sx + 1.6, after_sy + 2.9 + 7.9, 10, 7, 0.4)
 
-            If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+            If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
             Else
                 list.stringLT(string_w, after_sx + 1.6 + 10, after_sy + 2.9 + 7.9, 10, 6, 0.4)
             End If
 
-            string_w = BlankCheckValue(r_data("todoke_name"), TypeS) + " "
-            Select Case BlankCheckValue(r_data("todoke_keisyo"), TypeS)
+            string_w = BlankCheckValue(r_data("todoke_name"), TypeS.Str) + " "
+            Select Case BlankCheckValue(r_data("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     string_w += "様"
                 Case "002"
@@ -432,7 +432,7 @@ Public Class Cpt_A5_laser_b2w
             list.stringLT(string_w, after_sx + 1.6, after_sy + 3.6, 12, 7, 0.5)
             list.stringLT(string_w, after_sx + 1.6, after_sy + 3.3 + 7.9, 10, 7, 0.5)
 
-            If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+            If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
             Else
                 list.stringLT(string_w, after_sx + 1.6 + 10, after_sy + 3.3 + 7.9, 10, 6, 0.5)
@@ -445,41 +445,41 @@ Public Class Cpt_A5_laser_b2w
                 Select Case r_data("irai_print_kbn").ToString
                     Case "1"
                         '依頼主を印字
-                        list.stringLT("TEL." + BlankCheckValue(r_data("irai_tel"), TypeS), after_sx + 1.9, after_sy + 4.15, 11, 2.2, 0.3)
+                        list.stringLT("TEL." + BlankCheckValue(r_data("irai_tel"), TypeS.Str), after_sx + 1.9, after_sy + 4.15, 11, 2.2, 0.3)
 
-                        list.stringLT("TEL." + BlankCheckValue(r_data("irai_tel"), TypeS), after_sx + 1.95, after_sy + 4.2 + 7.4, 11, 2.2, 0.3)
+                        list.stringLT("TEL." + BlankCheckValue(r_data("irai_tel"), TypeS.Str), after_sx + 1.95, after_sy + 4.2 + 7.4, 11, 2.2, 0.3)
 
 
-                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                         Else
-                            list.stringLT("TEL." + BlankCheckValue(r_data("irai_tel"), TypeS), after_sx + 1.95 + 10, after_sy + 4.2 + 7.4, 11, 2.2, 0.3)
+                            list.stringLT("TEL." + BlankCheckValue(r_data("irai_tel"), TypeS.Str), after_sx + 1.95 + 10, after_sy + 4.2 + 7.4, 11, 2.2, 0.3)
 
                         End If
 
-                        If BlankCheckValue(r_data("irai_zip"), TypeS) = "" Then
+                        If BlankCheckValue(r_data("irai_zip"), TypeS.Str) = "" Then
                             string_w = ""
                         Else
-                            string_w = "〒" + Mid(BlankCheckValue(r_data("irai_zip"), TypeS), 1, 3) & "-" & Mid(BlankCheckValue(r_data("irai_zip"), TypeS), 4)
+                            string_w = "〒" + Mid(BlankCheckValue(r_data("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(r_data("irai_zip"), TypeS.Str), 4)
 
                         End If
                         list.stringLT(string_w, after_sx + 5.4, after_sy + 4.15, 11, 1.2, 0.3)
 
                         list.stringLT(string_w, after_sx + 5.45, after_sy + 4.2 + 7.4, 11, 1.2, 0.3)
 
-                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                         Else
                             list.stringLT(string_w, after_sx + 5.45 + 9, after_sy + 4.2 + 7.4, 11, 1.2, 0.3)
 
                         End If
 
-                        string_w = BlankCheckValue(r_data("irai_add1"), TypeS)
-                        If BlankCheckValue(r_data("irai_add2"), TypeS).ToString <> "" Then string_w = string_w + vbCrLf + BlankCheckValue(r_data("irai_add2"), TypeS)
-                        If BlankCheckValue(r_data("irai_name2"), TypeS).ToString <> "" Then
+                        string_w = BlankCheckValue(r_data("irai_add1"), TypeS.Str)
+                        If BlankCheckValue(r_data("irai_add2"), TypeS.Str).ToString <> "" Then string_w = string_w + vbCrLf + BlankCheckValue(r_data("irai_add2"), TypeS.Str)
+                        If BlankCheckValue(r_data("irai_name2"), TypeS.Str).ToString <> "" Then
                             list.stringLT(string_w, after_sx + 1.9, after_sy + 4.45, 11, 5, 0.6)
                             list.stringLT(string_w, after_sx + 1.95, after_sy + 4.5 + 7.4, 10, 7, 0.6)
-                            If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                            If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                             Else
                                 list.stringLT(string_w, after_sx + 1.95 + 10, after_sy + 4.5 + 7.4, 10, 6, 0.6)
@@ -488,27 +488,27 @@ Public Class Cpt_A5_laser_b2w
                         Else
                             list.stringLT(string_w, after_sx + 1.9, after_sy + 4.45, 11, 5, 0.9)
                             list.stringLT(string_w, after_sx + 1.95, after_sy + 4.5 + 7.4, 10, 7, 0.9)
-                            If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                            If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                             Else
                                 list.stringLT(string_w, after_sx + 1.95 + 10, after_sy + 4.5 + 7.4, 10, 6, 0.9)
 
                             End If
                         End If
-                        string_w = BlankCheckValue(r_data("irai_name2"), TypeS)
+                        string_w = BlankCheckValue(r_data("irai_name2"), TypeS.Str)
                         list.stringLT(string_w, after_sx + 1.9, after_sy + 5.05, 11, 5, 0.3)
 
                         list.stringLT(string_w, after_sx + 1.95, after_sy + 5.1 + 7.4, 11, 7, 0.3)
 
-                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                         Else
                             list.stringLT(string_w, after_sx + 1.95 + 10, after_sy + 5.1 + 7.4, 11, 6, 0.3)
 
                         End If
 
-                        string_w = BlankCheckValue(r_data("irai_name"), TypeS) + " "
-                        Select Case BlankCheckValue(r_data("irai_keisyo"), TypeS)
+                        string_w = BlankCheckValue(r_data("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(r_data("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 string_w += "様"
                             Case "002"
@@ -518,11 +518,11 @@ Public Class Cpt_A5_laser_b2w
                             Case Else
                                 string_w += "様"
                         End Select
-                        If BlankCheckValue(r_data("irai_name2"), TypeS).ToString <> "" Then
+                        If BlankCheckValue(r_data("irai_name2"), TypeS.Str).ToString <> "" Then
                             list.stringLT(string_w, after_sx + 1.9, after_sy + 5.35, 11, 5, 0.4)
                             list.stringLT(string_w, after_sx + 1.95, after_sy + 5.4 + 7.4, 11, 7, 0.3)
 
-                            If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                            If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                             Else
                                 list.stringLT(string_w, after_sx + 1.95 + 10, after_sy + 5.4 + 7.4, 11, 6, 0.3)
@@ -532,7 +532,7 @@ Public Class Cpt_A5_laser_b2w
                             list.stringLT(string_w, after_sx + 1.9, after_sy + 5.25, 11, 5, 0.4)
                             list.stringLT(string_w, after_sx + 1.95, after_sy + 5.3 + 7.4, 11, 7, 0.4)
 
-                            If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                            If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                             Else
                                 list.stringLT(string_w, after_sx + 1.95 + 10, after_sy + 5.3 + 7.4, 11, 6, 0.4)
@@ -542,39 +542,39 @@ Public Class Cpt_A5_laser_b2w
 
                     Case "2"
                         '発送元を印字
-                        list.stringLT("TEL." + BlankCheckValue(r_data("company_tel"), TypeS), after_sx + 1.9, after_sy + 4.15, 11, 2.2, 0.3)
+                        list.stringLT("TEL." + BlankCheckValue(r_data("company_tel"), TypeS.Str), after_sx + 1.9, after_sy + 4.15, 11, 2.2, 0.3)
 
-                        list.stringLT("TEL." + BlankCheckValue(r_data("company_tel"), TypeS), after_sx + 1.95, after_sy + 4.2 + 7.4, 11, 2.2, 0.3)
+                        list.stringLT("TEL." + BlankCheckValue(r_data("company_tel"), TypeS.Str), after_sx + 1.95, after_sy + 4.2 + 7.4, 11, 2.2, 0.3)
 
-                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                         Else
-                            list.stringLT("TEL." + BlankCheckValue(r_data("company_tel"), TypeS), after_sx + 1.95 + 10, after_sy + 4.2 + 7.4, 11, 2.2, 0.3)
+                            list.stringLT("TEL." + BlankCheckValue(r_data("company_tel"), TypeS.Str), after_sx + 1.95 + 10, after_sy + 4.2 + 7.4, 11, 2.2, 0.3)
 
                         End If
 
-                        If BlankCheckValue(r_data("company_zip"), TypeS) = "" Then
+                        If BlankCheckValue(r_data("company_zip"), TypeS.Str) = "" Then
                             string_w = ""
                         Else
-                            string_w = "〒" + Mid(BlankCheckValue(r_data("company_zip"), TypeS), 1, 3) & "-" & Mid(BlankCheckValue(r_data("company_zip"), TypeS), 4)
+                            string_w = "〒" + Mid(BlankCheckValue(r_data("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(r_data("company_zip"), TypeS.Str), 4)
                         End If
                         list.stringLT(string_w, after_sx + 5.4, after_sy + 4.15, 11, 1.2, 0.3)
 
                         list.stringLT(string_w, after_sx + 5.45, after_sy + 4.2 + 7.4, 11, 1.2, 0.3)
 
-                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                         Else
                             list.stringLT(string_w, after_sx + 5.45 + 9, after_sy + 4.2 + 7.4, 11, 1.2, 0.3)
 
                         End If
-                        string_w = BlankCheckValue(r_data("company_add1"), TypeS)
-                        If BlankCheckValue(r_data("company_add2"), TypeS).ToString <> "" Then string_w = string_w + vbCrLf + BlankCheckValue(r_data("company_add2"), TypeS)
-                        If BlankCheckValue(r_data("company_name"), TypeS).ToString <> "" Then
+                        string_w = BlankCheckValue(r_data("company_add1"), TypeS.Str)
+                        If BlankCheckValue(r_data("company_add2"), TypeS.Str).ToString <> "" Then string_w = string_w + vbCrLf + BlankCheckValue(r_data("company_add2"), TypeS.Str)
+                        If BlankCheckValue(r_data("company_name"), TypeS.Str).ToString <> "" Then
                             list.stringLT(string_w, after_sx + 1.9, after_sy + 4.45, 11, 5, 0.6)
                             list.stringLT(string_w, after_sx + 1.95, after_sy + 4.5 + 7.4, 10, 7, 0.6)
 
-                            If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                            If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                             Else
                                 list.stringLT(string_w, after_sx + 1.95 + 10, after_sy + 4.5 + 7.4, 10, 6, 0.6)
@@ -584,30 +584,30 @@ Public Class Cpt_A5_laser_b2w
                             list.stringLT(string_w, after_sx + 1.9, after_sy + 4.45, 11, 5, 0.9)
                             list.stringLT(string_w, after_sx + 1.95, after_sy + 4.5 + 7.4, 10, 7, 0.9)
 
-                            If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                            If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                             Else
                                 list.stringLT(string_w, after_sx + 1.95 + 10, after_sy + 4.5 + 7.4, 10, 6, 0.9)
 
                             End If
                         End If
-                        string_w = BlankCheckValue(r_data("company_name"), TypeS)
+                        string_w = BlankCheckValue(r_data("company_name"), TypeS.Str)
                         list.stringLT(string_w, after_sx + 1.9, after_sy + 5.05, 11, 5, 0.3)
                         list.stringLT(string_w, after_sx + 1.95, after_sy + 5.1 + 7.4, 11, 7, 0.3)
 
-                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                         Else
                             list.stringLT(string_w, after_sx + 1.95 + 10, after_sy + 5.1 + 7.4, 11, 6, 0.3)
 
                         End If
 
-                        string_w = BlankCheckValue(r_data("daihyo_name"), TypeS) + " "
-                        If BlankCheckValue(r_data("company_name"), TypeS).ToString <> "" Then
+                        string_w = BlankCheckValue(r_data("daihyo_name"), TypeS.Str) + " "
+                        If BlankCheckValue(r_data("company_name"), TypeS.Str).ToString <> "" Then
                             list.stringLT(string_w, after_sx + 1.9, after_sy + 5.35, 11, 5, 0.4)
                             list.stringLT(string_w, after_sx + 1.95, after_sy + 5.4 + 7.4, 11, 7, 0.3)
 
-                            If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                            If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                             Else
                                 list.stringLT(string_w, after_sx + 1.95 + 10, after_sy + 5.4 + 7.4, 11, 6, 0.3)
@@ -617,7 +617,7 @@ Public Class Cpt_A5_laser_b2w
                             list.stringLT(string_w, after_sx + 1.9, after_sy + 5.25, 11, 5, 0.4)
                             list.stringLT(string_w, after_sx + 1.95, after_sy + 5.3 + 7.4, 11, 7, 0.4)
 
-                            If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                            If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                             Else
                                 list.stringLT(string_w, after_sx + 1.95 + 10, after_sy + 5.3 + 7.4, 11, 6, 0.4)
@@ -628,40 +628,40 @@ Public Class Cpt_A5_laser_b2w
                 End Select
             Else
                 '依頼主部分印字
-                list.stringLT("TEL." + BlankCheckValue(r_data("irai_tel"), TypeS), after_sx + 1.9, after_sy + 4.15, 11, 2.2, 0.3)
+                list.stringLT("TEL." + BlankCheckValue(r_data("irai_tel"), TypeS.Str), after_sx + 1.9, after_sy + 4.15, 11, 2.2, 0.3)
 
-                list.stringLT("TEL." + BlankCheckValue(r_data("irai_tel"), TypeS), after_sx + 1.95, after_sy + 4.2 + 7.4, 11, 2.2, 0.3)
+                list.stringLT("TEL." + BlankCheckValue(r_data("irai_tel"), TypeS.Str), after_sx + 1.95, after_sy + 4.2 + 7.4, 11, 2.2, 0.3)
 
-                If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                 Else
-                    list.stringLT("TEL." + BlankCheckValue(r_data("irai_tel"), TypeS), after_sx + 1.95 + 10, after_sy + 4.2 + 7.4, 11, 2.2, 0.3)
+                    list.stringLT("TEL." + BlankCheckValue(r_data("irai_tel"), TypeS.Str), after_sx + 1.95 + 10, after_sy + 4.2 + 7.4, 11, 2.2, 0.3)
 
                 End If
 
-                If BlankCheckValue(r_data("irai_zip"), TypeS) = "" Then
+                If BlankCheckValue(r_data("irai_zip"), TypeS.Str) = "" Then
                     string_w = ""
                 Else
-                    string_w = "〒" + Mid(BlankCheckValue(r_data("irai_zip"), TypeS), 1, 3) & "-" & Mid(BlankCheckValue(r_data("irai_zip"), TypeS), 4)
+                    string_w = "〒" + Mid(BlankCheckValue(r_data("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(r_data("irai_zip"), TypeS.Str), 4)
                 End If
                 list.stringLT(string_w, after_sx + 5.4, after_sy + 4.15, 11, 1.2, 0.3)
 
                 list.stringLT(string_w, after_sx + 5.45, after_sy + 4.2 + 7.4, 11, 1.2, 0.3)
 
-                If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                 Else
                     list.stringLT(string_w, after_sx + 5.45 + 9, after_sy + 4.2 + 7.4, 11, 1.2, 0.3)
 
                 End If
 
-                string_w = BlankCheckValue(r_data("irai_add1"), TypeS)
-                If BlankCheckValue(r_data("irai_add2"), TypeS).ToString <> "" Then string_w = string_w + vbCrLf + BlankCheckValue(r_data("irai_add2"), TypeS)
-                If BlankCheckValue(r_data("irai_name2"), TypeS).ToString <> "" Then
+                string_w = BlankCheckValue(r_data("irai_add1"), TypeS.Str)
+                If BlankCheckValue(r_data("irai_add2"), TypeS.Str).ToString <> "" Then string_w = string_w + vbCrLf + BlankCheckValue(r_data("irai_add2"), TypeS.Str)
+                If BlankCheckValue(r_data("irai_name2"), TypeS.Str).ToString <> "" Then
                     list.stringLT(string_w, after_sx + 1.9, after_sy + 4.45, 11, 5, 0.6)
                     list.stringLT(string_w, after_sx + 1.95, after_sy + 4.5 + 7.4, 10, 7, 0.6)
 
-                    If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                    If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                     Else
                         list.stringLT(string_w, after_sx + 1.95 + 10, after_sy + 4.5 + 7.4, 10, 6, 0.6)
@@ -670,26 +670,26 @@ Public Class Cpt_A5_laser_b2w
                 Else
                     list.stringLT(string_w, after_sx + 1.9, after_sy + 4.45, 11, 5, 0.9)
                     list.stringLT(string_w, after_sx + 1.95, after_sy + 4.5 + 7.4, 10, 7, 0.9)
-                    If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                    If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                     Else
                         list.stringLT(string_w, after_sx + 1.95 + 10, after_sy + 4.5 + 7.4, 10, 6, 0.9)
 
                     End If
                 End If
-                string_w = BlankCheckValue(r_data("irai_name2"), TypeS)
+                string_w = BlankCheckValue(r_data("irai_name2"), TypeS.Str)
                 list.stringLT(string_w, after_sx + 1.9, after_sy + 5.05, 11, 5, 0.3)
                 list.stringLT(string_w, after_sx + 1.95, after_sy + 5.1 + 7.4, 11, 7, 0.3)
 
-                If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                 Else
                     list.stringLT(string_w, after_sx + 1.95 + 10, after_sy + 5.1 + 7.4, 11, 6, 0.3)
 
                 End If
 
-                string_w = BlankCheckValue(r_data("irai_name"), TypeS) + " "
-                Select Case BlankCheckValue(r_data("irai_keisyo"), TypeS)
+                string_w = BlankCheckValue(r_data("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(r_data("irai_keisyo"), TypeS.Str)
                     Case "001"
                         string_w += "様"
                     Case "002"
@@ -699,11 +699,11 @@ Public Class Cpt_A5_laser_b2w
                     Case Else
                         string_w += "様"
                 End Select
-                If BlankCheckValue(r_data("irai_name2"), TypeS).ToString <> "" Then
+                If BlankCheckValue(r_data("irai_name2"), TypeS.Str).ToString <> "" Then
                     list.stringLT(string_w, after_sx + 1.9, after_sy + 5.35, 11, 5, 0.4)
                     list.stringLT(string_w, after_sx + 1.95, after_sy + 5.4 + 7.4, 11, 7, 0.3)
 
-                    If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                    If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                     Else
                         list.stringLT(string_w, after_sx + 1.95 + 10, after_sy + 5.4 + 7.4, 11, 6, 0.3)
@@ -713,7 +713,7 @@ Public Class Cpt_A5_laser_b2w
                     list.stringLT(string_w, after_sx + 1.9, after_sy + 5.25, 11, 5, 0.4)
                     list.stringLT(string_w, after_sx + 1.95, after_sy + 5.3 + 7.4, 11, 7, 0.4)
 
-                    If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                    If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                     Else
                         list.stringLT(string_w, after_sx + 1.95 + 10, after_sy + 5.3 + 7.4, 11, 6, 0.4)
@@ -725,11 +725,11 @@ Public Class Cpt_A5_laser_b2w
 
             string_w = ""
             If r_data("print_flg1").ToString = "1" Then
-                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name1"), TypeS) & IIf(BlankCheckValue(r_data("Syohin_su1"), TypeI) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su1"), TypeI).ToString), TypeS)
+                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(r_data("Syohin_su1"), TypeI) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su1"), TypeI).ToString), TypeS.Str)
                 list.stringLT(string_w, after_sx + 1.9, after_sy + 5.7, 10, 4, 0.45)
                 list.stringLT(string_w, after_sx + 1.95, after_sy + 5.7 + 7.4, 8, 7, 0.2)
 
-                If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                 Else
                     list.stringLT(string_w, after_sx + 1.98 + 10, after_sy + 5.7 + 7.4, 8, 6, 0.2)
@@ -739,12 +739,12 @@ Public Class Cpt_A5_laser_b2w
 
             string_w = ""
             If r_data("print_flg2").ToString = "1" Then
-                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name2"), TypeS) & IIf(BlankCheckValue(r_data("Syohin_su2"), TypeI) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su2"), TypeI).ToString), TypeS)
+                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(r_data("Syohin_su2"), TypeI) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su2"), TypeI).ToString), TypeS.Str)
                 list.stringLT(string_w, after_sx + 1.9, after_sy + 6.1, 10, 4, 0.45)
 
                 list.stringLT(string_w, after_sx + 1.95, after_sy + 5.9 + 7.4, 8, 7, 0.2)
 
-                If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                 Else
                     list.stringLT(string_w, after_sx + 1.98 + 10, after_sy + 5.9 + 7.4, 8, 6, 0.2)
@@ -754,13 +754,13 @@ Public Class Cpt_A5_laser_b2w
 
             string_w = ""
             If r_data("print_flg3").ToString = "1" Then
-                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name3"), TypeS) & IIf(BlankCheckValue(r_data("Syohin_su3"), TypeI) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su3"), TypeI).ToString), TypeS)
+                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(r_data("Syohin_su3"), TypeI) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su3"), TypeI).ToString), TypeS.Str)
 
                 list.stringLT(string_w, after_sx + 1.9, after_sy + 6.5, 10, 4, 0.45)
 
                 list.stringLT(string_w, after_sx + 1.95, after_sy + 6.1 + 7.4, 8, 7, 0.2)
 
-                If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                 Else
                     list.stringLT(string_w, after_sx + 1.98 + 10, after_sy + 6.1 + 7.4, 8, 6, 0.2)
@@ -771,7 +771,7 @@ Public Class Cpt_A5_laser_b2w
             '適用ｺｰﾄﾞ
             string_w = ""
             If r_data("tekiyo_print_kbn").ToString = "1" Then
-                string_w = BlankCheckValue(r_data("tekiyo"), TypeS)
+                string_w = BlankCheckValue(r_data("tekiyo"), TypeS.Str)
 
                 list.stringLT(string_w, after_sx + 1.9, after_sy + 7.0, 10, 2.6, 0.6)
 
@@ -780,12 +780,12 @@ Public Class Cpt_A5_laser_b2w
             '■のし 'のし区分が"1"の場合印字
             string_w = ""
             If r_data("nosi_print_kbn").ToString = "1" Then
-                string_w = BlankCheckValue(r_data("nosi"), TypeS)
+                string_w = BlankCheckValue(r_data("nosi"), TypeS.Str)
                 list.stringLT(string_w, after_sx + 1.9, after_sy + 7.6, 10, 2.6, 0.3)
             End If
 
             ' 問い合わせ№ Barcode
-            Dim toiawase As String = BlankCheckValue(r_data("toiawase"), TypeS)
+            Dim toiawase As String = BlankCheckValue(r_data("toiawase"), TypeS.Str)
             If toiawase <> "" Then
                 list.stringLT(toiawase.Substring(0, 4) & "-" &
                         toiawase.Substring(4, 4) & "-" &
@@ -794,7 +794,7 @@ Public Class Cpt_A5_laser_b2w
                     toiawase.Substring(4, 4) & "-" &
                     toiawase.Substring(8, 4), after_sx + 8.45, after_sy + 1.25 + 7.9, 10, 2.3, 0.5)
 
-                If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                 Else
                     list.stringLT(toiawase.Substring(0, 4) & "-" &
@@ -819,20 +819,20 @@ Public Class Cpt_A5_laser_b2w
 
             '■受付日付
             If r_data("ukedt_print_kbn").ToString = "1" Then
-                list.stringLT(BlankCheckValue(r_data("ukedt_yy"), TypeS).ToString.PadLeft(4, " "c).Substring(0, 4), after_sx + 8.9, after_sy + 1.65, 8, 0.4, 0.3)
-                list.stringLT(BlankCheckValue(r_data("ukedt_mm"), TypeS).ToString.PadLeft(2, " "c), after_sx + 9.8, after_sy + 1.65, 8, 0.4, 0.3)
-                list.stringLT(BlankCheckValue(r_data("ukedt_dd"), TypeS).ToString.PadLeft(2, " "c), after_sx + 10.4, after_sy + 1.65, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(r_data("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(0, 4), after_sx + 8.9, after_sy + 1.65, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(r_data("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), after_sx + 9.8, after_sy + 1.65, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(r_data("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), after_sx + 10.4, after_sy + 1.65, 8, 0.4, 0.3)
 
-                list.stringLT(BlankCheckValue(r_data("ukedt_yy"), TypeS).ToString.PadLeft(4, " "c).Substring(0, 4), after_sx + 9.0, after_sy + 1.65 + 7.9, 8, 0.4, 0.3)
-                list.stringLT(BlankCheckValue(r_data("ukedt_mm"), TypeS).ToString.PadLeft(2, " "c), after_sx + 9.85, after_sy + 1.65 + 7.9, 8, 0.4, 0.3)
-                list.stringLT(BlankCheckValue(r_data("ukedt_dd"), TypeS).ToString.PadLeft(2, " "c), after_sx + 10.4, after_sy + 1.65 + 7.9, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(r_data("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(0, 4), after_sx + 9.0, after_sy + 1.65 + 7.9, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(r_data("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), after_sx + 9.85, after_sy + 1.65 + 7.9, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(r_data("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), after_sx + 10.4, after_sy + 1.65 + 7.9, 8, 0.4, 0.3)
 
-                If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                 Else
-                    list.stringLT(BlankCheckValue(r_data("ukedt_yy"), TypeS).ToString.PadLeft(4, " "c).Substring(0, 4), after_sx + 9.1 + 9, after_sy + 1.65 + 7.9, 8, 0.4, 0.3)
-                    list.stringLT(BlankCheckValue(r_data("ukedt_mm"), TypeS).ToString.PadLeft(2, " "c), after_sx + 9.95 + 9, after_sy + 1.65 + 7.9, 8, 0.4, 0.3)
-                    list.stringLT(BlankCheckValue(r_data("ukedt_dd"), TypeS).ToString.PadLeft(2, " "c), after_sx + 10.55 + 9, after_sy + 1.65 + 7.9, 8, 0.4, 0.3)
+                    list.stringLT(BlankCheckValue(r_data("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(0, 4), after_sx + 9.1 + 9, after_sy + 1.65 + 7.9, 8, 0.4, 0.3)
+                    list.stringLT(BlankCheckValue(r_data("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), after_sx + 9.95 + 9, after_sy + 1.65 + 7.9, 8, 0.4, 0.3)
+                    list.stringLT(BlankCheckValue(r_data("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), after_sx + 10.55 + 9, after_sy + 1.65 + 7.9, 8, 0.4, 0.3)
                 End If
             End If
             '■発日付 / ■発時刻
@@ -848,7 +848,7 @@ Public Class Cpt_A5_laser_b2w
                 list.stringLT(kd.Day.ToString("00"), after_sx + 10.1, after_sy + 2.6 + 7.9, 11, 0.5, 0.5)
                 list.stringLT("日", after_sx + 10.5, after_sy + 2.6 + 7.9, 11, 0.5, 0.5)
 
-                If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                 Else
                     list.stringLT(kd.Month.ToString("00"), after_sx + 9.5 + 9, after_sy + 2.65 + 7.9, 11, 0.5, 0.5)
@@ -865,7 +865,7 @@ Public Class Cpt_A5_laser_b2w
 
                         list.stringLT("午前中", after_sx + 9.4, after_sy + 3.65 + 7.9, 11, 1.5, 0.4)
 
-                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                         Else
                             list.stringLT("午前中", after_sx + 9.5 + 9, after_sy + 3.65 + 8.1, 11, 1.5, 0.4)
@@ -877,7 +877,7 @@ Public Class Cpt_A5_laser_b2w
 
                         list.stringLT("14～16時", after_sx + 9.4, after_sy + 3.65 + 7.9, 11, 1.5, 0.4)
 
-                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                         Else
                             list.stringLT("14～16時", after_sx + 9.5 + 9, after_sy + 3.65 + 8.1, 11, 1.5, 0.4)
@@ -887,7 +887,7 @@ Public Class Cpt_A5_laser_b2w
 
                         list.stringLT("16～18時", after_sx + 9.4, after_sy + 3.65 + 7.9, 11, 1.5, 0.4)
 
-                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                         Else
                             list.stringLT("16～18時", after_sx + 9.5 + 9, after_sy + 3.65 + 8.1, 11, 1.5, 0.4)
@@ -897,7 +897,7 @@ Public Class Cpt_A5_laser_b2w
 
                         list.stringLT("18～20時", after_sx + 9.4, after_sy + 3.65 + 7.9, 11, 1.5, 0.4)
 
-                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                         Else
                             list.stringLT("18～20時", after_sx + 9.5 + 9, after_sy + 3.65 + 8.1, 11, 1.5, 0.4)
@@ -907,7 +907,7 @@ Public Class Cpt_A5_laser_b2w
 
                         list.stringLT("19～21時", after_sx + 9.4, after_sy + 3.65 + 7.9, 11, 1.5, 0.4)
 
-                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                         Else
                             list.stringLT("19～21時", after_sx + 9.6 + 9, after_sy + 3.6 + 8.1, 11, 1.5, 0.4)
@@ -915,7 +915,7 @@ Public Class Cpt_A5_laser_b2w
                     Case Else
                         list.stringLT("指定なし", after_sx + 9.3, after_sy + 3.55, 11, 1.5, 0.4)
                         list.stringLT("指定なし", after_sx + 9.4, after_sy + 3.65 + 7.9, 11, 1.5, 0.4)
-                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                        If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                         Else
                             list.stringLT("指定なし", after_sx + 9.5 + 9, after_sy + 3.65 + 8.1, 11, 1.5, 0.4)
@@ -947,12 +947,12 @@ Public Class Cpt_A5_laser_b2w
                 list.stringLT(CStr(r_data("hakosize")), after_sx + 9.5, after_sy + 5.3, 12, 1, 0.8)
             End If
             string_w = ""
-            string_w = BlankCheckValue(r_data("lcd"), TypeS)
+            string_w = BlankCheckValue(r_data("lcd"), TypeS.Str)
             list.stringLT(string_w, after_sx + 2.7, after_sy + 8.41, 7, 1, 0.3)
             list.stringLT(string_w, after_sx + 10.0, after_sy + 8.4 + 5.2, 7, 1, 0.3)
             list.stringLT("0120-01-9625", after_sx + 4.9, after_sy + 8.45 + 5.2, 8, 2.2, 0.4)
 
-            If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+            If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
             Else
                 list.stringLT(string_w, after_sx + 8.7 + 9.8, after_sy + 8 + 5.35, 8, 1, 0.3)
@@ -965,13 +965,13 @@ Public Class Cpt_A5_laser_b2w
             '■電話
             Dim c_pt As Decimal = 0.23 'コピー時のＰ点
             Dim c_sagyo As Decimal = -0.15 'サイドウインドウを折った時のオフセット
-            list.stringLC("TEL." + BlankCheckValue(r_data("todoke_tel"), TypeS), after_sx + 11.4 + c_pt, after_sy + 0.7 + c_sagyo, 12, 6.5, 0.5)
+            list.stringLC("TEL." + BlankCheckValue(r_data("todoke_tel"), TypeS.Str), after_sx + 11.4 + c_pt, after_sy + 0.7 + c_sagyo, 12, 6.5, 0.5)
 
             string_w = ""
-            If BlankCheckValue(r_data("todoke_zip"), TypeS) = "" Then
+            If BlankCheckValue(r_data("todoke_zip"), TypeS.Str) = "" Then
                 string_w = ""
             Else
-                string_w = "〒" + Mid(BlankCheckValue(r_data("todoke_zip"), TypeS), 1, 3) & "-" & Mid(BlankCheckValue(r_data("todoke_zip"), TypeS), 4)
+                string_w = "〒" + Mid(BlankCheckValue(r_data("todoke_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(r_data("todoke_zip"), TypeS.Str), 4)
 
             End If
 
@@ -979,20 +979,20 @@ Public Class Cpt_A5_laser_b2w
 
             '■届け先 届け先郵便番号 / 住所1 / 住所2  すぐ下に続けて届け先会社
             string_w = ""
-            string_w = BlankCheckValue(r_data("todoke_add1"), TypeS) + vbCrLf + BlankCheckValue(r_data("todoke_add2"), TypeS)
+            string_w = BlankCheckValue(r_data("todoke_add1"), TypeS.Str) + vbCrLf + BlankCheckValue(r_data("todoke_add2"), TypeS.Str)
 
             list.stringLT(string_w, after_sx + 11.4 + c_pt, after_sy + 1.5 + c_sagyo, 12, 6.5, 1.1)
 
             '■届け先 届け先会社
             string_w = ""
-            string_w = BlankCheckValue(r_data("todoke_name2"), TypeS)
+            string_w = BlankCheckValue(r_data("todoke_name2"), TypeS.Str)
 
             list.stringLT(string_w, after_sx + 11.4 + c_pt, after_sy + 2.5 + c_sagyo, 11, 6.5, 0.5)
 
             '■届け先 届け先名
             string_w = ""
-            string_w = BlankCheckValue(r_data("todoke_name"), TypeS) + " "
-            Select Case BlankCheckValue(r_data("todoke_keisyo"), TypeS)
+            string_w = BlankCheckValue(r_data("todoke_name"), TypeS.Str) + " "
+            Select Case BlankCheckValue(r_data("todoke_keisyo"), TypeS.Str)
                 Case "001"
                     string_w += "様"
                 Case "002"
@@ -1012,24 +1012,24 @@ Public Class Cpt_A5_laser_b2w
                 Select Case r_data("irai_print_kbn").ToString
                     Case "1"
                         '依頼主を印字
-                        list.stringLT("TEL." + BlankCheckValue(r_data("irai_tel"), TypeS), after_sx + 11.9 + c_pt, after_sy + 3.6 + c_sagyo, 12, 2.2, 0.5)
-                        If BlankCheckValue(r_data("irai_zip"), TypeS) = "" Then
+                        list.stringLT("TEL." + BlankCheckValue(r_data("irai_tel"), TypeS.Str), after_sx + 11.9 + c_pt, after_sy + 3.6 + c_sagyo, 12, 2.2, 0.5)
+                        If BlankCheckValue(r_data("irai_zip"), TypeS.Str) = "" Then
                             string_w = ""
                         Else
-                            string_w = "〒" + Mid(BlankCheckValue(r_data("irai_zip"), TypeS), 1, 3) & "-" & Mid(BlankCheckValue(r_data("irai_zip"), TypeS), 4)
+                            string_w = "〒" + Mid(BlankCheckValue(r_data("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(r_data("irai_zip"), TypeS.Str), 4)
                         End If
                         list.stringLT(string_w, after_sx + 15.6 + c_pt, after_sy + 3.6 + c_sagyo, 12, 1.2, 0.5)
-                        string_w = BlankCheckValue(r_data("irai_add1"), TypeS)
-                        If BlankCheckValue(r_data("irai_add2"), TypeS).ToString <> "" Then string_w = string_w + vbCrLf + BlankCheckValue(r_data("irai_add2"), TypeS)
-                        If BlankCheckValue(r_data("irai_name2"), TypeS).ToString <> "" Then
+                        string_w = BlankCheckValue(r_data("irai_add1"), TypeS.Str)
+                        If BlankCheckValue(r_data("irai_add2"), TypeS.Str).ToString <> "" Then string_w = string_w + vbCrLf + BlankCheckValue(r_data("irai_add2"), TypeS.Str)
+                        If BlankCheckValue(r_data("irai_name2"), TypeS.Str).ToString <> "" Then
                             list.stringLT(string_w, after_sx + 11.9 + c_pt, after_sy + 3.9 + c_sagyo, 11, 6, 0.7)
                         Else
                             list.stringLT(string_w, after_sx + 11.9 + c_pt, after_sy + 3.9 + c_sagyo, 11, 6, 1.1)
                         End If
-                        string_w = BlankCheckValue(r_data("irai_name2"), TypeS)
+                        string_w = BlankCheckValue(r_data("irai_name2"), TypeS.Str)
                         list.stringLT(string_w, after_sx + 11.9 + c_pt, after_sy + 4.6 + c_sagyo, 11, 6, 0.4)
-                        string_w = BlankCheckValue(r_data("irai_name"), TypeS) + " "
-                        Select Case BlankCheckValue(r_data("irai_keisyo"), TypeS)
+                        string_w = BlankCheckValue(r_data("irai_name"), TypeS.Str) + " "
+                        Select Case BlankCheckValue(r_data("irai_keisyo"), TypeS.Str)
                             Case "001"
                                 string_w += "様"
                             Case "002"
@@ -1044,48 +1044,48 @@ Public Class Cpt_A5_laser_b2w
 
                     Case "2"
                         '発送元を印字
-                        list.stringLT("TEL." + BlankCheckValue(r_data("company_tel"), TypeS), after_sx + 11.9 + c_pt, after_sy + 3.6 + c_sagyo, 12, 2.2, 0.5)
-                        If BlankCheckValue(r_data("company_zip"), TypeS) = "" Then
+                        list.stringLT("TEL." + BlankCheckValue(r_data("company_tel"), TypeS.Str), after_sx + 11.9 + c_pt, after_sy + 3.6 + c_sagyo, 12, 2.2, 0.5)
+                        If BlankCheckValue(r_data("company_zip"), TypeS.Str) = "" Then
                             string_w = ""
                         Else
-                            string_w = "〒" + Mid(BlankCheckValue(r_data("company_zip"), TypeS), 1, 3) & "-" & Mid(BlankCheckValue(r_data("company_zip"), TypeS), 4)
+                            string_w = "〒" + Mid(BlankCheckValue(r_data("company_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(r_data("company_zip"), TypeS.Str), 4)
                         End If
                         list.stringLT(string_w, after_sx + 15.6 + c_pt, after_sy + 3.6 + c_sagyo, 12, 1.2, 0.5)
-                        string_w = BlankCheckValue(r_data("company_add1"), TypeS)
-                        If BlankCheckValue(r_data("company_add2"), TypeS).ToString <> "" Then string_w = string_w + vbCrLf + BlankCheckValue(r_data("company_add2"), TypeS)
-                        If BlankCheckValue(r_data("company_name"), TypeS).ToString <> "" Then
+                        string_w = BlankCheckValue(r_data("company_add1"), TypeS.Str)
+                        If BlankCheckValue(r_data("company_add2"), TypeS.Str).ToString <> "" Then string_w = string_w + vbCrLf + BlankCheckValue(r_data("company_add2"), TypeS.Str)
+                        If BlankCheckValue(r_data("company_name"), TypeS.Str).ToString <> "" Then
                             list.stringLT(string_w, after_sx + 11.9 + c_pt, after_sy + 3.9 + c_sagyo, 11, 6, 0.7)
                         Else
                             list.stringLT(string_w, after_sx + 11.9 + c_pt, after_sy + 3.9 + c_sagyo, 11, 6, 1.1)
                         End If
-                        string_w = BlankCheckValue(r_data("company_name"), TypeS)
+                        string_w = BlankCheckValue(r_data("company_name"), TypeS.Str)
                         list.stringLT(string_w, after_sx + 11.9 + c_pt, after_sy + 4.6 + c_sagyo, 11, 6, 0.4)
 
-                        string_w = BlankCheckValue(r_data("daihyo_name"), TypeS) + " "
+                        string_w = BlankCheckValue(r_data("daihyo_name"), TypeS.Str) + " "
 
                         list.stringLT(string_w, after_sx + 11.9 + c_pt, after_sy + 5.0 + c_sagyo, 11, 6, 0.5)
                 End Select
             Else
                 '依頼主のみ印字
-                list.stringLT("TEL." + BlankCheckValue(r_data("irai_tel"), TypeS), after_sx + 11.9 + c_pt, after_sy + 3.6 + c_sagyo, 12, 2.2, 0.5)
-                If BlankCheckValue(r_data("irai_zip"), TypeS) = "" Then
+                list.stringLT("TEL." + BlankCheckValue(r_data("irai_tel"), TypeS.Str), after_sx + 11.9 + c_pt, after_sy + 3.6 + c_sagyo, 12, 2.2, 0.5)
+                If BlankCheckValue(r_data("irai_zip"), TypeS.Str) = "" Then
                     string_w = ""
                 Else
-                    string_w = "〒" + Mid(BlankCheckValue(r_data("irai_zip"), TypeS), 1, 3) & "-" & Mid(BlankCheckValue(r_data("irai_zip"), TypeS), 4)
+                    string_w = "〒" + Mid(BlankCheckValue(r_data("irai_zip"), TypeS.Str), 1, 3) & "-" & Mid(BlankCheckValue(r_data("irai_zip"), TypeS.Str), 4)
                 End If
                 list.stringLT(string_w, after_sx + 15.6 + c_pt, after_sy + 3.6 + c_sagyo, 12, 1.2, 0.5)
-                string_w = BlankCheckValue(r_data("irai_add1"), TypeS)
-                If BlankCheckValue(r_data("irai_add2"), TypeS).ToString <> "" Then string_w = string_w + vbCrLf + BlankCheckValue(r_data("irai_add2"), TypeS)
-                If BlankCheckValue(r_data("irai_name2"), TypeS).ToString <> "" Then
+                string_w = BlankCheckValue(r_data("irai_add1"), TypeS.Str)
+                If BlankCheckValue(r_data("irai_add2"), TypeS.Str).ToString <> "" Then string_w = string_w + vbCrLf + BlankCheckValue(r_data("irai_add2"), TypeS.Str)
+                If BlankCheckValue(r_data("irai_name2"), TypeS.Str).ToString <> "" Then
                     list.stringLT(string_w, after_sx + 11.9 + c_pt, after_sy + 3.9 + c_sagyo, 11, 6, 0.7)
                 Else
                     list.stringLT(string_w, after_sx + 11.9 + c_pt, after_sy + 3.9 + c_sagyo, 11, 6, 1.1)
                 End If
-                string_w = BlankCheckValue(r_data("irai_name2"), TypeS)
+                string_w = BlankCheckValue(r_data("irai_name2"), TypeS.Str)
                 list.stringLT(string_w, after_sx + 11.9 + c_pt, after_sy + 4.6 + c_sagyo, 11, 6, 0.4)
 
-                string_w = BlankCheckValue(r_data("irai_name"), TypeS) + " "
-                Select Case BlankCheckValue(r_data("irai_keisyo"), TypeS)
+                string_w = BlankCheckValue(r_data("irai_name"), TypeS.Str) + " "
+                Select Case BlankCheckValue(r_data("irai_keisyo"), TypeS.Str)
                     Case "001"
                         string_w += "様"
                     Case "002"
@@ -1102,19 +1102,19 @@ Public Class Cpt_A5_laser_b2w
 
             string_w = ""
             If r_data("print_flg1").ToString = "1" Then
-                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name1"), TypeS) & IIf(BlankCheckValue(r_data("Syohin_su1"), TypeI) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su1"), TypeI).ToString), TypeS)
+                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(r_data("Syohin_su1"), TypeI) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su1"), TypeI).ToString), TypeS.Str)
                 list.stringLT(string_w, after_sx + 11.9 + c_pt, after_sy + 5.5 + c_sagyo, 8, 5.6, 0.3)
             End If
 
             string_w = ""
             If r_data("print_flg2").ToString = "1" Then
-                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name2"), TypeS) & IIf(BlankCheckValue(r_data("Syohin_su2"), TypeI) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su2"), TypeI).ToString), TypeS)
+                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(r_data("Syohin_su2"), TypeI) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su2"), TypeI).ToString), TypeS.Str)
 
                 list.stringLT(string_w, after_sx + 11.9 + c_pt, after_sy + 5.8 + c_sagyo, 8, 5.6, 0.3)
             End If
             string_w = ""
             If r_data("print_flg3").ToString = "1" Then
-                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name3"), TypeS) & IIf(BlankCheckValue(r_data("Syohin_su3"), TypeI) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su3"), TypeI).ToString), TypeS)
+                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(r_data("Syohin_su3"), TypeI) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su3"), TypeI).ToString), TypeS.Str)
                 list.stringLT(string_w, after_sx + 11.9 + c_pt, after_sy + 6.1 + c_sagyo, 8, 5.6, 0.3)
             End If
 
@@ -1125,14 +1125,14 @@ Public Class Cpt_A5_laser_b2w
             '■適用ｺｰﾄﾞ
             string_w = ""
             If r_data("tekiyo_print_kbn").ToString = "1" Then
-                string_w = BlankCheckValue(r_data("tekiyo"), TypeS)
+                string_w = BlankCheckValue(r_data("tekiyo"), TypeS.Str)
                 list.stringLT(string_w, after_sx + 11.9 + c_pt, after_sy + 6.4 + c_sagyo, 8, 5.6, 0.3)
             End If
 
             '■のし 'のし区分が"1"の場合印字
             string_w = ""
             If r_data("nosi_print_kbn").ToString = "1" Then
-                string_w = BlankCheckValue(r_data("nosi"), TypeS)
+                string_w = BlankCheckValue(r_data("nosi"), TypeS.Str)
                 list.stringLT(string_w, after_sx + 11.9 + c_pt, after_sy + 6.7 + c_sagyo, 8, 5.6, 0.3)
             End If
 
@@ -1159,9 +1159,9 @@ Public Class Cpt_A5_laser_b2w
 
             '■受付日付
             If r_data("ukedt_print_kbn").ToString = "1" Then
-                list.stringLT(BlankCheckValue(r_data("ukedt_yy"), TypeS).ToString.PadLeft(4, " "c).Substring(2, 2), after_sx + 18.2, after_sy + 0.55, 8, 0.4, 0.3)
-                list.stringLT(BlankCheckValue(r_data("ukedt_mm"), TypeS).ToString.PadLeft(2, " "c), after_sx + 18.88, after_sy + 0.55, 8, 0.4, 0.3)
-                list.stringLT(BlankCheckValue(r_data("ukedt_dd"), TypeS).ToString.PadLeft(2, " "c), after_sx + 19.45, after_sy + 0.55, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(r_data("ukedt_yy"), TypeS.Str).ToString.PadLeft(4, " "c).Substring(2, 2), after_sx + 18.2, after_sy + 0.55, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(r_data("ukedt_mm"), TypeS.Str).ToString.PadLeft(2, " "c), after_sx + 18.88, after_sy + 0.55, 8, 0.4, 0.3)
+                list.stringLT(BlankCheckValue(r_data("ukedt_dd"), TypeS.Str).ToString.PadLeft(2, " "c), after_sx + 19.45, after_sy + 0.55, 8, 0.4, 0.3)
             End If
 
             '■発日付 / ■発時刻
@@ -1202,7 +1202,7 @@ Public Class Cpt_A5_laser_b2w
                     list.setbrushColor(Brushes.White)
                     list.stringCC("冷蔵", after_sx + 18.7, after_sy + 3.3, 1.3, 0.6, 12)
 
-                    If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                    If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                     Else
                         list.wakufill(after_sx + 9.9 + 9, after_sy + 12.4, 1.1, 0.5)
@@ -1218,7 +1218,7 @@ Public Class Cpt_A5_laser_b2w
                     list.setbrushColor(Brushes.White)
                     list.stringCC("冷凍", after_sx + 18.7, after_sy + 3.3, 1.3, 0.6, 12)
 
-                    If BlankCheckValue(r_data("haso_print_kbn"), TypeS).ToString = "1" Or kakunin_s = "on" Then
+                    If BlankCheckValue(r_data("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin_s = "on" Then
 
                     Else
                         list.wakufill(after_sx + 9.9 + 9, after_sy + 12.4, 1.1, 0.5)
@@ -1239,7 +1239,7 @@ Public Class Cpt_A5_laser_b2w
             End If
 
             string_w = ""
-            string_w = BlankCheckValue(r_data("lcd"), TypeS)
+            string_w = BlankCheckValue(r_data("lcd"), TypeS.Str)
             list.stringLT(string_w, after_sx + 12.7 + c_pt, after_sy + 7.65 + c_sagyo, 7, 1, 0.3)
 
             list.stringLT("0120-01-9625", after_sx + 11.7 + c_pt, after_sy + 8.16 + c_sagyo, 8, 2.2, 0.4)
