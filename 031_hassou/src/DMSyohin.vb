@@ -120,22 +120,22 @@ Public Class DMSyohin
             For Each DR As DataRow In ds.Tables(0).Rows
                 ' These are string comparisons, so they act as numeric ranges only for three-digit
                 ' codes. Together both branches keep every type from 143 to 168 out of the list.
-                If BlankCheckValue(DR("dentype"), TypeS).ToString >= "143" _
-                        AndAlso BlankCheckValue(DR("dentype"), TypeS).ToString <= "145" _
-                        OrElse (BlankCheckValue(DR("dentype"), TypeS).ToString >= "148" _
-                        AndAlso BlankCheckValue(DR("dentype"), TypeS).ToString <= "157") Then
+                If BlankCheckValue(DR("dentype"), TypeS.Str).ToString >= "143" _
+                        AndAlso BlankCheckValue(DR("dentype"), TypeS.Str).ToString <= "145" _
+                        OrElse (BlankCheckValue(DR("dentype"), TypeS.Str).ToString >= "148" _
+                        AndAlso BlankCheckValue(DR("dentype"), TypeS.Str).ToString <= "157") Then
                     'スルー
-                ElseIf BlankCheckValue(DR("dentype"), TypeS).ToString >= "146" _
-                        AndAlso BlankCheckValue(DR("dentype"), TypeS).ToString <= "147" _
-                        OrElse (BlankCheckValue(DR("dentype"), TypeS).ToString >= "158" _
-                        AndAlso BlankCheckValue(DR("dentype"), TypeS).ToString <= "168") Then
+                ElseIf BlankCheckValue(DR("dentype"), TypeS.Str).ToString >= "146" _
+                        AndAlso BlankCheckValue(DR("dentype"), TypeS.Str).ToString <= "147" _
+                        OrElse (BlankCheckValue(DR("dentype"), TypeS.Str).ToString >= "158" _
+                        AndAlso BlankCheckValue(DR("dentype"), TypeS.Str).ToString <= "168") Then
                     ''コンビネーターは抜き
                 Else
 
                     ' DentypeList and the combo items are added together, so a combo index is also
                     ' the matching DentypeList index.
-                    DentypeList.Add(BlankCheckValue(DR("dentype"), TypeS).ToString)
-                    cbo_dentype.Items.Add(BlankCheckValue(DR("denname"), TypeS) + " で印刷する")
+                    DentypeList.Add(BlankCheckValue(DR("dentype"), TypeS.Str).ToString)
+                    cbo_dentype.Items.Add(BlankCheckValue(DR("denname"), TypeS.Str) + " で印刷する")
                 End If
             Next
             ' A saved default that is not among the listed types falls back to the first entry.

@@ -140,7 +140,7 @@ Partial Public Class Frm_import_mail
 
             For Each dr As DataRow In ds.Tables(0).Rows
 
-                TekiyoList.Add(BlankCheckValue(dr("tekiyo_name"), TypeS).ToString)
+                TekiyoList.Add(BlankCheckValue(dr("tekiyo_name"), TypeS.Str).ToString)
 
             Next
         End If
@@ -171,8 +171,8 @@ Partial Public Class Frm_import_mail
 
             For Each dr As DataRow In ds.Tables(0).Rows
 
-                NoshiList.Add(BlankCheckValue(dr("noshi_cd"), TypeS).ToString)
-                NoshiNameList.Add(BlankCheckValue(dr("noshi_name"), TypeS).ToString)
+                NoshiList.Add(BlankCheckValue(dr("noshi_cd"), TypeS.Str).ToString)
+                NoshiNameList.Add(BlankCheckValue(dr("noshi_name"), TypeS.Str).ToString)
 
             Next
         End If
@@ -199,7 +199,7 @@ Partial Public Class Frm_import_mail
 
             For Each dr As DataRow In ds.Tables(0).Rows
 
-                SoryoList.Add(BlankCheckValue(dr("soryo"), TypeS).ToString)
+                SoryoList.Add(BlankCheckValue(dr("soryo"), TypeS.Str).ToString)
 
             Next
         End If
@@ -226,8 +226,8 @@ Partial Public Class Frm_import_mail
 
             For Each dr As DataRow In ds.Tables(0).Rows
 
-                DentypeList.Add(BlankCheckValue(dr("dentype"), TypeS).ToString)
-                DentypeNameList.Add(BlankCheckValue(dr("denname"), TypeS).ToString)
+                DentypeList.Add(BlankCheckValue(dr("dentype"), TypeS.Str).ToString)
+                DentypeNameList.Add(BlankCheckValue(dr("denname"), TypeS.Str).ToString)
 
             Next
         End If
@@ -262,10 +262,10 @@ Partial Public Class Frm_import_mail
 
             For Each dr As DataRow In ds.Tables(0).Rows
 
-                SyohinList.Add(BlankCheckValue(dr("syohin_cd"), TypeS).ToString)
+                SyohinList.Add(BlankCheckValue(dr("syohin_cd"), TypeS.Str).ToString)
                 ' The search code is padded to five characters before the colon. For example,
                 ' search code "12" and name "Tea" give "12   :Tea".
-                SyohinNameList.Add(BlankCheckValue(dr("serchcd"), TypeS).ToString.PadRight(5) & ":" & BlankCheckValue(dr("syohin_name"), TypeS).ToString)
+                SyohinNameList.Add(BlankCheckValue(dr("serchcd"), TypeS.Str).ToString.PadRight(5) & ":" & BlankCheckValue(dr("syohin_name"), TypeS.Str).ToString)
 
                 ' A price that cannot be converted is stored as 0 so that SyohinTanka stays
                 ' aligned by index with SyohinList.
@@ -447,11 +447,11 @@ Partial Public Class Frm_import_mail
         '取得したファイルパスをセット
         For Each dr As DataRow In ds.Tables(0).Rows
 
-            txt_filepath.Text = CType(BlankCheckValue(dr("amazon_filepath"), TypeS), String)
-            txt_sellerId.Text = CType(BlankCheckValue(dr("sellerId"), TypeS), String)
-            txt_marketplaceId.Text = CType(BlankCheckValue(dr("marketplaceId"), TypeS), String)
-            txt_accessKeyId.Text = CType(BlankCheckValue(dr("accessKeyId"), TypeS), String)
-            txt_secretAccessKey.Text = CType(BlankCheckValue(dr("secretAccessKey"), TypeS), String)
+            txt_filepath.Text = CType(BlankCheckValue(dr("amazon_filepath"), TypeS.Str), String)
+            txt_sellerId.Text = CType(BlankCheckValue(dr("sellerId"), TypeS.Str), String)
+            txt_marketplaceId.Text = CType(BlankCheckValue(dr("marketplaceId"), TypeS.Str), String)
+            txt_accessKeyId.Text = CType(BlankCheckValue(dr("accessKeyId"), TypeS.Str), String)
+            txt_secretAccessKey.Text = CType(BlankCheckValue(dr("secretAccessKey"), TypeS.Str), String)
 
             ' Only "1" turns auto on. A null value or any other value leaves it off.
             If dr("amazon_autoflg").ToString <> Nothing AndAlso dr("amazon_autoflg").ToString = "1" Then

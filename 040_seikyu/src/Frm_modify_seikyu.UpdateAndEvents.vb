@@ -56,20 +56,20 @@ Partial Public Class Frm_modify_seikyu
         ' rows still to be checked.
         For i = fps_list.RowCount - 1 To 0 Step -1
             '空行だった場合_削除
-            If BlankCheckValue(fps_list.Cells(i, 4).Value, TypeS).ToString = "" And _
-            BlankCheckValue(fps_list.Cells(i, 18).Value, TypeS).ToString = "" Then
+            If BlankCheckValue(fps_list.Cells(i, 4).Value, TypeS.Str).ToString = "" And _
+            BlankCheckValue(fps_list.Cells(i, 18).Value, TypeS.Str).ToString = "" Then
                 ' A row counts as blank only when both column 4 and column 18 are empty. A row
                 ' with column 18 set but no product is reported as an error instead of being
                 ' removed.
                 fps_list.RemoveRows(i, 1)
             Else
-                If BlankCheckValue(fps_list.Cells(i, 4).Value, TypeS).ToString = "" Then
+                If BlankCheckValue(fps_list.Cells(i, 4).Value, TypeS.Str).ToString = "" Then
                     MessageBox.Show((i + 1).ToString & "行目の商品が指定されていません。")
                     fps_list.ActiveRowIndex = i
                     Return False
-                ElseIf BlankCheckValue(fps_list.Cells(i, 22).Value, TypeS).ToString = "1" And _
-                BlankCheckValue(fps_list.Cells(i, 23).Value, TypeS).ToString = "1" Then
-                    If BlankCheckValue(fps_list.Cells(i, 25).Value, TypeS).ToString = "" Then
+                ElseIf BlankCheckValue(fps_list.Cells(i, 22).Value, TypeS.Str).ToString = "1" And _
+                BlankCheckValue(fps_list.Cells(i, 23).Value, TypeS.Str).ToString = "1" Then
+                    If BlankCheckValue(fps_list.Cells(i, 25).Value, TypeS.Str).ToString = "" Then
                         MessageBox.Show((i + 1).ToString & "行目の届け先が指定されていません。")
                         fps_list.ActiveRowIndex = i
                         Return False
@@ -253,13 +253,13 @@ Partial Public Class Frm_modify_seikyu
                 Dim strseikyutai As String = "" '請求体
                 Dim strseikyugroup As String = ""     'sortを設定する時に必要
 
-                Dtbuydt = BlankCheckValue(fps_list.Cells(i, 18).Value, TypeS).ToString
-                dtrireki = BlankCheckValue(fps_list.Cells(i, 19).Value, TypeS).ToString
-                dtkouji = BlankCheckValue(fps_list.Cells(i, 20).Value, TypeS).ToString
+                Dtbuydt = BlankCheckValue(fps_list.Cells(i, 18).Value, TypeS.Str).ToString
+                dtrireki = BlankCheckValue(fps_list.Cells(i, 19).Value, TypeS.Str).ToString
+                dtkouji = BlankCheckValue(fps_list.Cells(i, 20).Value, TypeS.Str).ToString
                 strcompany = Mod_variable.ClsGloval.gs_company
-                dtseikyuflg = BlankCheckValue(fps_list.Cells(i, 22).Value, TypeS).ToString.Trim
-                strseikyutai = BlankCheckValue(fps_list.Cells(i, 23).Value, TypeS).ToString
-                strseikyugroup = BlankCheckValue(fps_list.Cells(i, 21).Value, TypeS).ToString
+                dtseikyuflg = BlankCheckValue(fps_list.Cells(i, 22).Value, TypeS.Str).ToString.Trim
+                strseikyutai = BlankCheckValue(fps_list.Cells(i, 23).Value, TypeS.Str).ToString
+                strseikyugroup = BlankCheckValue(fps_list.Cells(i, 21).Value, TypeS.Str).ToString
 
                 '発注backupテーブルの更新
                 If Dtbuydt = "" Then
@@ -361,7 +361,7 @@ Partial Public Class Frm_modify_seikyu
             Case 5
                 Dim frm As Frm_lookup_syohin = New Frm_lookup_syohin
                 frm.SetValue(ClsGloval)
-                frm.is_cd = BlankCheckValue(fps_list.Cells(e.Row, 4).Value, TypeS).ToString
+                frm.is_cd = BlankCheckValue(fps_list.Cells(e.Row, 4).Value, TypeS.Str).ToString
                 AddHandler frm.Click_Syohin, AddressOf Select_Syohin1
                 frm.ShowDialog()
 
@@ -555,7 +555,7 @@ Partial Public Class Frm_modify_seikyu
                     '要素が一致している(編集がなかった場合)
                 Else
                     ' When column 23 is "2", the typed amount is kept and is not recalculated.
-                    If BlankCheckValue(fps_list.Cells(fps_list.ActiveRowIndex, 23).Value, TypeS).ToString = "2" Then
+                    If BlankCheckValue(fps_list.Cells(fps_list.ActiveRowIndex, 23).Value, TypeS.Str).ToString = "2" Then
                         '課金の倍は処理を行わない。
                     Else
                         ' Amount = unit price × quantity, for example 1200 × 3 = 3600.

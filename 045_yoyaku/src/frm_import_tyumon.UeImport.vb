@@ -120,7 +120,7 @@ Partial Public Class frm_import_tyumon
                 ' trimming; one hit is enough, so the scan stops there.
                 Dim ValBlank As Long
                 For Each ValBlank In ShrList
-                    If BlankCheckValue(fps_sheet.Cells(DataCnt, ValBlank).Value, cmn.cmnModule.TypeS).ToString.Trim <> "" Then
+                    If BlankCheckValue(fps_sheet.Cells(DataCnt, ValBlank).Value, cmn.cmnModule.TypeS.Str).ToString.Trim <> "" Then
                         blnBlankRow = True
                         Exit For
                     End If
@@ -178,7 +178,7 @@ Partial Public Class frm_import_tyumon
                                 ' zeros, e.g. "００１２３" becomes "123". Text that is not a whole
                                 ' number before the point fails the conversion and stops the whole
                                 ' import.
-                                str_buy.Customer_id = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(0, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                str_buy.Customer_id = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(0, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                                 Try
                                     Dim Customer_id As Long
                                     Dim cust As String() = Split(str_buy.Customer_id, ".")
@@ -215,20 +215,20 @@ Partial Public Class frm_import_tyumon
                                 MessageBox.Show(DataCnt.ToString & "行目の依頼主CD(" & str_buy.Customer_id & ")が見つかりません。")
                                 Return False
                             End If
-                            str_buy.Customer_name = BlankCheckValue(cls_customer1.Cname, cmn.cmnModule.TypeS)
-                            str_buy.Customer_kana = BlankCheckValue(cls_customer1.Ckana, cmn.cmnModule.TypeS)
-                            str_buy.Customer_zip = BlankCheckValue(cls_customer1.Czip, cmn.cmnModule.TypeS)
-                            str_buy.Customer_add1 = BlankCheckValue(cls_customer1.Cadd1, cmn.cmnModule.TypeS)
-                            str_buy.Customer_add2 = BlankCheckValue(cls_customer1.Cadd2, cmn.cmnModule.TypeS)
-                            str_buy.Customer_add3 = BlankCheckValue(cls_customer1.Cadd3, cmn.cmnModule.TypeS)
-                            str_buy.Customer_tel = BlankCheckValue(cls_customer1.Ctel, cmn.cmnModule.TypeS)
-                            str_buy.Customer_fax = BlankCheckValue(cls_customer1.Cfax, cmn.cmnModule.TypeS)
-                            str_buy.Customer_keitai = BlankCheckValue(cls_customer1.Ckeitai, cmn.cmnModule.TypeS)
-                            str_buy.Customer_email = BlankCheckValue(cls_customer1.Cemail, cmn.cmnModule.TypeS)
-                            str_buy.Customer_nyukin = BlankCheckValue(cls_customer1.Cnyukin, cmn.cmnModule.TypeS)
-                            str_buy.Customer_hurikomi = BlankCheckValue(cls_customer1.Churikomi, cmn.cmnModule.TypeS)
-                            str_buy.Customer_tyukai = BlankCheckValue(cls_customer1.Ctyukai, cmn.cmnModule.TypeS)
-                            str_buy.Customer_tel2 = BlankCheckValue(cls_customer1.Ctel2, cmn.cmnModule.TypeS)
+                            str_buy.Customer_name = BlankCheckValue(cls_customer1.Cname, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_kana = BlankCheckValue(cls_customer1.Ckana, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_zip = BlankCheckValue(cls_customer1.Czip, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_add1 = BlankCheckValue(cls_customer1.Cadd1, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_add2 = BlankCheckValue(cls_customer1.Cadd2, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_add3 = BlankCheckValue(cls_customer1.Cadd3, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_tel = BlankCheckValue(cls_customer1.Ctel, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_fax = BlankCheckValue(cls_customer1.Cfax, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_keitai = BlankCheckValue(cls_customer1.Ckeitai, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_email = BlankCheckValue(cls_customer1.Cemail, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_nyukin = BlankCheckValue(cls_customer1.Cnyukin, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_hurikomi = BlankCheckValue(cls_customer1.Churikomi, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_tyukai = BlankCheckValue(cls_customer1.Ctyukai, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_tel2 = BlankCheckValue(cls_customer1.Ctel2, cmn.cmnModule.TypeS.Str)
                             ' Nyukin_Status is "1" only when Cnyukin is exactly "001", and "2" for
                             ' anything else, including empty.
                             If cls_customer1.Cnyukin = "001" Then
@@ -236,8 +236,8 @@ Partial Public Class frm_import_tyumon
                             Else
                                 str_buy.Nyukin_Status = "2"
                             End If
-                            str_buy.Customer_name2 = BlankCheckValue(cls_customer1.Cname2, cmn.cmnModule.TypeS)
-                            str_buy.keisyo = BlankCheckValue(cls_customer1.Ckeisyo, cmn.cmnModule.TypeS)
+                            str_buy.Customer_name2 = BlankCheckValue(cls_customer1.Cname2, cmn.cmnModule.TypeS.Str)
+                            str_buy.keisyo = BlankCheckValue(cls_customer1.Ckeisyo, cmn.cmnModule.TypeS.Str)
                         ' Mode 1 uses one fixed code for every row. A bad code therefore fails on
                         ' the first data row, and these messages carry no row number.
                         Case 1
@@ -257,7 +257,7 @@ Partial Public Class frm_import_tyumon
                             Else
                                 ' Same parsing as the file code, applied to the fixed value in
                                 ' column 2.
-                                str_buy.Customer_id = BlankCheckValue(fps_import_Sheet1.Cells(0, 2).Value, cmn.cmnModule.TypeS).ToString
+                                str_buy.Customer_id = BlankCheckValue(fps_import_Sheet1.Cells(0, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 Try
                                     Dim Customer_id As Long
                                     Dim cust As String() = Split(str_buy.Customer_id, ".")
@@ -289,27 +289,27 @@ Partial Public Class frm_import_tyumon
                                 MessageBox.Show("依頼主CD(" & str_buy.Customer_id & ")が見つかりません。")
                                 Return False
                             End If
-                            str_buy.Customer_name = BlankCheckValue(cls_customer1.Cname, cmn.cmnModule.TypeS)
-                            str_buy.Customer_kana = BlankCheckValue(cls_customer1.Ckana, cmn.cmnModule.TypeS)
-                            str_buy.Customer_zip = BlankCheckValue(cls_customer1.Czip, cmn.cmnModule.TypeS)
-                            str_buy.Customer_add1 = BlankCheckValue(cls_customer1.Cadd1, cmn.cmnModule.TypeS)
-                            str_buy.Customer_add2 = BlankCheckValue(cls_customer1.Cadd2, cmn.cmnModule.TypeS)
-                            str_buy.Customer_add3 = BlankCheckValue(cls_customer1.Cadd3, cmn.cmnModule.TypeS)
-                            str_buy.Customer_tel = BlankCheckValue(cls_customer1.Ctel, cmn.cmnModule.TypeS)
-                            str_buy.Customer_fax = BlankCheckValue(cls_customer1.Cfax, cmn.cmnModule.TypeS)
-                            str_buy.Customer_keitai = BlankCheckValue(cls_customer1.Ckeitai, cmn.cmnModule.TypeS)
-                            str_buy.Customer_email = BlankCheckValue(cls_customer1.Cemail, cmn.cmnModule.TypeS)
-                            str_buy.Customer_nyukin = BlankCheckValue(cls_customer1.Cnyukin, cmn.cmnModule.TypeS)
-                            str_buy.Customer_hurikomi = BlankCheckValue(cls_customer1.Churikomi, cmn.cmnModule.TypeS)
-                            str_buy.Customer_tyukai = BlankCheckValue(cls_customer1.Ctyukai, cmn.cmnModule.TypeS)
-                            str_buy.Customer_tel2 = BlankCheckValue(cls_customer1.Ctel2, cmn.cmnModule.TypeS)
+                            str_buy.Customer_name = BlankCheckValue(cls_customer1.Cname, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_kana = BlankCheckValue(cls_customer1.Ckana, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_zip = BlankCheckValue(cls_customer1.Czip, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_add1 = BlankCheckValue(cls_customer1.Cadd1, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_add2 = BlankCheckValue(cls_customer1.Cadd2, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_add3 = BlankCheckValue(cls_customer1.Cadd3, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_tel = BlankCheckValue(cls_customer1.Ctel, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_fax = BlankCheckValue(cls_customer1.Cfax, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_keitai = BlankCheckValue(cls_customer1.Ckeitai, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_email = BlankCheckValue(cls_customer1.Cemail, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_nyukin = BlankCheckValue(cls_customer1.Cnyukin, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_hurikomi = BlankCheckValue(cls_customer1.Churikomi, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_tyukai = BlankCheckValue(cls_customer1.Ctyukai, cmn.cmnModule.TypeS.Str)
+                            str_buy.Customer_tel2 = BlankCheckValue(cls_customer1.Ctel2, cmn.cmnModule.TypeS.Str)
                             If cls_customer1.Cnyukin = "001" Then
                                 str_buy.Nyukin_Status = "1"
                             Else
                                 str_buy.Nyukin_Status = "2"
                             End If
-                            str_buy.Customer_name2 = BlankCheckValue(cls_customer1.Cname2, cmn.cmnModule.TypeS)
-                            str_buy.keisyo = BlankCheckValue(cls_customer1.Ckeisyo, cmn.cmnModule.TypeS)
+                            str_buy.Customer_name2 = BlankCheckValue(cls_customer1.Cname2, cmn.cmnModule.TypeS.Str)
+                            str_buy.keisyo = BlankCheckValue(cls_customer1.Ckeisyo, cmn.cmnModule.TypeS.Str)
                         Case 2
 
                             '依頼主名称のチェック
@@ -326,7 +326,7 @@ Partial Public Class frm_import_tyumon
                                     MessageBox.Show("依頼主名が指定されていません")
                                     Return False
                                 Else
-                                    str_buy.Customer_name = BlankCheckValue(fps_import_Sheet1.Cells(1, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buy.Customer_name = BlankCheckValue(fps_import_Sheet1.Cells(1, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 End If
                             ElseIf fps_import_Sheet1.Cells(1, 1).Value = "-1" Then
 
@@ -342,7 +342,7 @@ Partial Public Class frm_import_tyumon
                                 MessageBox.Show("依頼主名が指定されていません")
                                 Return False
                             Else
-                                str_buy.Customer_name = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(1, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                str_buy.Customer_name = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(1, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                             End If
 
                             ' Telephone follows the same rules as the name, except that a blank
@@ -361,7 +361,7 @@ Partial Public Class frm_import_tyumon
                                     MessageBox.Show("依頼主TELが指定されていません")
                                     Return False
                                 Else
-                                    str_buy.Customer_tel = BlankCheckValue(fps_import_Sheet1.Cells(6, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buy.Customer_tel = BlankCheckValue(fps_import_Sheet1.Cells(6, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 End If
                             ElseIf fps_import_Sheet1.Cells(6, 1).Value = "-1" Then
                                 'ファイル上の列を指定されていない場合は
@@ -376,7 +376,7 @@ Partial Public Class frm_import_tyumon
                                 MessageBox.Show("依頼主TELが指定されていません")
                                 Return False
                             Else
-                                str_buy.Customer_tel = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(6, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                str_buy.Customer_tel = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(6, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                             End If
 
                             ' Narrowed and trimmed before the lookup, so both the search and any
@@ -402,9 +402,9 @@ Partial Public Class frm_import_tyumon
                                 If CBool(fps_import_Sheet1.Cells(2, 0).Value) = True Then
                                     ' Zip is narrowed, stripped of hyphens and trimmed, e.g.
                                     ' "１２３-４５６７" becomes "1234567".
-                                    str_buy.Customer_zip = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(2, 2).Value, cmn.cmnModule.TypeS).ToString, vbNarrow).Replace("-", "").Trim
+                                    str_buy.Customer_zip = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(2, 2).Value, cmn.cmnModule.TypeS.Str).ToString, vbNarrow).Replace("-", "").Trim
                                 ElseIf fps_import_Sheet1.Cells(2, 1).Value <> "-1" Then
-                                    str_buy.Customer_zip = StrConv(BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(2, 1).Value).Value, cmn.cmnModule.TypeS).ToString, vbNarrow).Replace("-", "").Trim
+                                    str_buy.Customer_zip = StrConv(BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(2, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString, vbNarrow).Replace("-", "").Trim
                                 Else
                                     str_buy.Customer_zip = ""
                                 End If
@@ -412,41 +412,41 @@ Partial Public Class frm_import_tyumon
                                 ' Each optional field takes the fixed value when its column-0 flag
                                 ' is set, otherwise the mapped file column, otherwise "".
                                 If CBool(fps_import_Sheet1.Cells(3, 0).Value) = True Then
-                                    str_buy.Customer_add1 = BlankCheckValue(fps_import_Sheet1.Cells(3, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buy.Customer_add1 = BlankCheckValue(fps_import_Sheet1.Cells(3, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 ElseIf fps_import_Sheet1.Cells(3, 1).Value <> "-1" Then
-                                    str_buy.Customer_add1 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(3, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buy.Customer_add1 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(3, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                                 Else
                                     str_buy.Customer_add1 = ""
                                 End If
 
                                 If CBool(fps_import_Sheet1.Cells(4, 0).Value) = True Then
-                                    str_buy.Customer_add2 = BlankCheckValue(fps_import_Sheet1.Cells(4, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buy.Customer_add2 = BlankCheckValue(fps_import_Sheet1.Cells(4, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 ElseIf fps_import_Sheet1.Cells(4, 1).Value <> "-1" Then
-                                    str_buy.Customer_add2 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(4, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buy.Customer_add2 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(4, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                                 Else
                                     str_buy.Customer_add2 = ""
                                 End If
 
                                 If CBool(fps_import_Sheet1.Cells(5, 0).Value) = True Then
-                                    str_buy.Customer_name2 = BlankCheckValue(fps_import_Sheet1.Cells(5, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buy.Customer_name2 = BlankCheckValue(fps_import_Sheet1.Cells(5, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 ElseIf fps_import_Sheet1.Cells(5, 1).Value <> "-1" Then
-                                    str_buy.Customer_name2 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(5, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buy.Customer_name2 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(5, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                                 Else
                                     str_buy.Customer_name2 = ""
                                 End If
 
                                 If CBool(fps_import_Sheet1.Cells(7, 0).Value) = True Then
-                                    str_buy.Customer_fax = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(7, 2).Value, cmn.cmnModule.TypeS).ToString, vbNarrow).Trim
+                                    str_buy.Customer_fax = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(7, 2).Value, cmn.cmnModule.TypeS.Str).ToString, vbNarrow).Trim
                                 ElseIf fps_import_Sheet1.Cells(7, 1).Value <> "-1" Then
-                                    str_buy.Customer_fax = StrConv(BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(7, 1).Value).Value, cmn.cmnModule.TypeS).ToString, vbNarrow).Trim
+                                    str_buy.Customer_fax = StrConv(BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(7, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString, vbNarrow).Trim
                                 Else
                                     str_buy.Customer_fax = ""
                                 End If
 
                                 If CBool(fps_import_Sheet1.Cells(8, 0).Value) = True Then
-                                    str_buy.Customer_keitai = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(8, 2).Value, cmn.cmnModule.TypeS).ToString, vbNarrow).Trim
+                                    str_buy.Customer_keitai = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(8, 2).Value, cmn.cmnModule.TypeS.Str).ToString, vbNarrow).Trim
                                 ElseIf fps_import_Sheet1.Cells(8, 1).Value <> "-1" Then
-                                    str_buy.Customer_keitai = StrConv(BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(8, 1).Value).Value, cmn.cmnModule.TypeS).ToString, vbNarrow).Trim
+                                    str_buy.Customer_keitai = StrConv(BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(8, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString, vbNarrow).Trim
                                 Else
                                     str_buy.Customer_keitai = ""
                                 End If
@@ -517,27 +517,27 @@ Partial Public Class frm_import_tyumon
 
                                 '2019/03/22　検索により取得した情報は入力しても変わらないように情報を上書き
                                 If CBool(fps_import_Sheet1.Cells(2, 0).Value) = True Then
-                                    str_buy.Customer_zip = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(2, 2).Value, cmn.cmnModule.TypeS).ToString, vbNarrow).Replace("-", "").Trim
+                                    str_buy.Customer_zip = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(2, 2).Value, cmn.cmnModule.TypeS.Str).ToString, vbNarrow).Replace("-", "").Trim
                                 End If
 
                                 If CBool(fps_import_Sheet1.Cells(3, 0).Value) = True Then
-                                    str_buy.Customer_add1 = BlankCheckValue(fps_import_Sheet1.Cells(3, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buy.Customer_add1 = BlankCheckValue(fps_import_Sheet1.Cells(3, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 End If
 
                                 If CBool(fps_import_Sheet1.Cells(4, 0).Value) = True Then
-                                    str_buy.Customer_add2 = BlankCheckValue(fps_import_Sheet1.Cells(4, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buy.Customer_add2 = BlankCheckValue(fps_import_Sheet1.Cells(4, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 End If
 
                                 If CBool(fps_import_Sheet1.Cells(5, 0).Value) = True Then
-                                    str_buy.Customer_name2 = BlankCheckValue(fps_import_Sheet1.Cells(5, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buy.Customer_name2 = BlankCheckValue(fps_import_Sheet1.Cells(5, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 End If
 
                                 If CBool(fps_import_Sheet1.Cells(7, 0).Value) = True Then
-                                    str_buy.Customer_fax = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(7, 2).Value, cmn.cmnModule.TypeS).ToString, vbNarrow).Trim
+                                    str_buy.Customer_fax = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(7, 2).Value, cmn.cmnModule.TypeS.Str).ToString, vbNarrow).Trim
                                 End If
 
                                 If CBool(fps_import_Sheet1.Cells(8, 0).Value) = True Then
-                                    str_buy.Customer_keitai = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(8, 2).Value, cmn.cmnModule.TypeS).ToString, vbNarrow).Trim
+                                    str_buy.Customer_keitai = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(8, 2).Value, cmn.cmnModule.TypeS.Str).ToString, vbNarrow).Trim
                                 End If
 
                                 ' Customer_nyukin is replaced by gs_nyukin even for a matched
@@ -560,12 +560,12 @@ Partial Public Class frm_import_tyumon
                                 ' With only a fixed second line, that value is copied into add3 as
                                 ' well as add2.
                                 If CBool(fps_import_Sheet1.Cells(3, 0).Value) = True Then
-                                    UpdateAdd(str_buy.Customer_zip, BlankCheckValue(str_buy.Customer_add1, cmn.cmnModule.TypeS).ToString, BlankCheckValue(str_buy.Customer_add2, cmn.cmnModule.TypeS).ToString, ue_add1_C, ue_add2_C, ue_yubin_C, cn, dbtran)
+                                    UpdateAdd(str_buy.Customer_zip, BlankCheckValue(str_buy.Customer_add1, cmn.cmnModule.TypeS.Str).ToString, BlankCheckValue(str_buy.Customer_add2, cmn.cmnModule.TypeS.Str).ToString, ue_add1_C, ue_add2_C, ue_yubin_C, cn, dbtran)
                                     str_buy.Customer_add1 = ue_add1_C
                                     str_buy.Customer_add2 = ue_add2_C
                                     str_buy.Customer_add3 = ue_yubin_C
                                 ElseIf CBool(fps_import_Sheet1.Cells(4, 0).Value) = True Then
-                                    str_buy.Customer_add3 = BlankCheckValue(fps_import_Sheet1.Cells(4, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buy.Customer_add3 = BlankCheckValue(fps_import_Sheet1.Cells(4, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 End If
 
                                 'フリー入力対応 add 2017/02/20
@@ -625,7 +625,7 @@ Partial Public Class frm_import_tyumon
                             Else
                                 ' Same dot-cutting, narrowing and Int64 round trip as the sender
                                 ' code.
-                                str_buy.seikyu_cd = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(9, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                str_buy.seikyu_cd = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(9, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                                 Try
                                     Dim Seikyusaki_cd As Long
                                     Dim seikyu As String() = Split(str_buy.seikyu_cd, ".")
@@ -677,7 +677,7 @@ Partial Public Class frm_import_tyumon
                                 MessageBox.Show("請求先CDが指定されていません")
                                 Return False
                             Else
-                                str_buy.seikyu_cd = BlankCheckValue(fps_import_Sheet1.Cells(9, 2).Value, cmn.cmnModule.TypeS).ToString
+                                str_buy.seikyu_cd = BlankCheckValue(fps_import_Sheet1.Cells(9, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 Try
                                     Dim Seikyusaki_cd As Long
                                     Dim seikyu As String() = Split(str_buy.seikyu_cd, ".")
@@ -728,7 +728,7 @@ Partial Public Class frm_import_tyumon
                                     MessageBox.Show("請求先名が指定されていません")
                                     Return False
                                 Else
-                                    ue_hcode = BlankCheckValue(fps_import_Sheet1.Cells(10, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    ue_hcode = BlankCheckValue(fps_import_Sheet1.Cells(10, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 End If
                             ElseIf fps_import_Sheet1.Cells(10, 1).Value = "-1" Then
                                 cls_customer1.Dispose()             'Cls_customer
@@ -742,7 +742,7 @@ Partial Public Class frm_import_tyumon
                                 MessageBox.Show("請求先名が指定されていません")
                                 Return False
                             Else
-                                ue_hcode = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(10, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                ue_hcode = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(10, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                             End If
 
                             If CBool(fps_import_Sheet1.Cells(11, 0).Value) = True Then
@@ -758,7 +758,7 @@ Partial Public Class frm_import_tyumon
                                     MessageBox.Show("請求先TELが指定されていません")
                                     Return False
                                 Else
-                                    ue_htel = BlankCheckValue(fps_import_Sheet1.Cells(11, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    ue_htel = BlankCheckValue(fps_import_Sheet1.Cells(11, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 End If
                             ElseIf fps_import_Sheet1.Cells(11, 1).Value = "-1" Then
                                 cls_customer1.Dispose()             'Cls_customer
@@ -772,7 +772,7 @@ Partial Public Class frm_import_tyumon
                                 MessageBox.Show("請求先TELが指定されていません")
                                 Return False
                             Else
-                                ue_htel = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(11, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                ue_htel = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(11, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                             End If
 
                             ' Telephone is narrowed and trimmed before the lookup. A blank
@@ -803,7 +803,7 @@ Partial Public Class frm_import_tyumon
                                 If ue_hcode.Length > 50 Then
                                     ue_str_err = ue_str_err & "請求先名称が50桁以上です。" & vbCrLf
                                 End If
-                                If BlankCheckValue(ue_htel, cmn.cmnModule.TypeS).ToString.Length > 15 Then
+                                If BlankCheckValue(ue_htel, cmn.cmnModule.TypeS.Str).ToString.Length > 15 Then
                                     ue_str_err = ue_str_err & "請求先TELが15桁以上です。" & vbCrLf
                                 End If
 
@@ -844,14 +844,14 @@ Partial Public Class frm_import_tyumon
                     ' replaced by today as "yyyy/MM/dd", and with no mapping it is today. An
                     ' unreadable date never stops the import.
                     If CBool(fps_import_Sheet1.Cells(42, 0).Value) = True Then
-                        str_buy.den_toroku_dt = BlankCheckValue(fps_import_Sheet1.Cells(42, 2).Value, cmn.cmnModule.TypeS).ToString
+                        str_buy.den_toroku_dt = BlankCheckValue(fps_import_Sheet1.Cells(42, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                         Try
                             Dim ue_den_dt As Date = Convert.ToDateTime(str_buy.den_toroku_dt)
                         Catch ex As Exception
                             str_buy.den_toroku_dt = Date.Today.Date.ToString("yyyy/MM/dd")
                         End Try
                     ElseIf fps_import_Sheet1.Cells(42, 1).Value <> "-1" Then
-                        str_buy.den_toroku_dt = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(42, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                        str_buy.den_toroku_dt = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(42, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                         Try
                             Dim ue_den_dt As Date = Convert.ToDateTime(str_buy.den_toroku_dt)
                         Catch ex As Exception
@@ -909,7 +909,7 @@ Partial Public Class frm_import_tyumon
                                 MessageBox.Show("届け先CDが指定されていません")
                                 Return False
                             Else
-                                str_buydetail.Customer_id = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(12, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                str_buydetail.Customer_id = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(12, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                                 Try
                                     Dim Customer_id As Long
                                     Dim cust As String() = Split(str_buydetail.Customer_id, ".")
@@ -941,19 +941,19 @@ Partial Public Class frm_import_tyumon
                                 MessageBox.Show(DataCnt.ToString & "行目の届け先CD(" & str_buydetail.Customer_id & ")が見つかりません。")
                                 Return False
                             End If
-                            str_buydetail.Customer_name = BlankCheckValue(cls_customer1.Cname, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_kana = BlankCheckValue(cls_customer1.Ckana, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_zip = BlankCheckValue(cls_customer1.Czip, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_add1 = BlankCheckValue(cls_customer1.Cadd1, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_add2 = BlankCheckValue(cls_customer1.Cadd2, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_add3 = BlankCheckValue(cls_customer1.Cadd3, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_tel = BlankCheckValue(cls_customer1.Ctel, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_fax = BlankCheckValue(cls_customer1.Cfax, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_keitai = BlankCheckValue(cls_customer1.Ckeitai, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_email = BlankCheckValue(cls_customer1.Cemail, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_tel2 = BlankCheckValue(cls_customer1.Ctel2, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_name2 = BlankCheckValue(cls_customer1.Cname2, cmn.cmnModule.TypeS)
-                            str_buydetail.keisyo = BlankCheckValue(cls_customer1.Ckeisyo, cmn.cmnModule.TypeS)
+                            str_buydetail.Customer_name = BlankCheckValue(cls_customer1.Cname, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_kana = BlankCheckValue(cls_customer1.Ckana, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_zip = BlankCheckValue(cls_customer1.Czip, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_add1 = BlankCheckValue(cls_customer1.Cadd1, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_add2 = BlankCheckValue(cls_customer1.Cadd2, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_add3 = BlankCheckValue(cls_customer1.Cadd3, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_tel = BlankCheckValue(cls_customer1.Ctel, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_fax = BlankCheckValue(cls_customer1.Cfax, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_keitai = BlankCheckValue(cls_customer1.Ckeitai, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_email = BlankCheckValue(cls_customer1.Cemail, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_tel2 = BlankCheckValue(cls_customer1.Ctel2, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_name2 = BlankCheckValue(cls_customer1.Cname2, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.keisyo = BlankCheckValue(cls_customer1.Ckeisyo, cmn.cmnModule.TypeS.Str)
                         Case 1
 
                             '届け先CDのチェック
@@ -971,7 +971,7 @@ Partial Public Class frm_import_tyumon
                             Else
                                 ' Fixed delivery code; a bad value fails on the first data row, so
                                 ' the messages carry no row number.
-                                str_buydetail.Customer_id = BlankCheckValue(fps_import_Sheet1.Cells(12, 2).Value, cmn.cmnModule.TypeS).ToString
+                                str_buydetail.Customer_id = BlankCheckValue(fps_import_Sheet1.Cells(12, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 Try
                                     Dim Customer_id As Long
                                     Dim cust As String() = Split(str_buydetail.Customer_id, ".")
@@ -1003,19 +1003,19 @@ Partial Public Class frm_import_tyumon
                                 MessageBox.Show("届け先CD(" & str_buydetail.Customer_id & ")が見つかりません。")
                                 Return False
                             End If
-                            str_buydetail.Customer_name = BlankCheckValue(cls_customer1.Cname, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_kana = BlankCheckValue(cls_customer1.Ckana, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_zip = BlankCheckValue(cls_customer1.Czip, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_add1 = BlankCheckValue(cls_customer1.Cadd1, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_add2 = BlankCheckValue(cls_customer1.Cadd2, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_add3 = BlankCheckValue(cls_customer1.Cadd3, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_tel = BlankCheckValue(cls_customer1.Ctel, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_fax = BlankCheckValue(cls_customer1.Cfax, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_keitai = BlankCheckValue(cls_customer1.Ckeitai, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_email = BlankCheckValue(cls_customer1.Cemail, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_tel2 = BlankCheckValue(cls_customer1.Ctel2, cmn.cmnModule.TypeS)
-                            str_buydetail.Customer_name2 = BlankCheckValue(cls_customer1.Cname2, cmn.cmnModule.TypeS)
-                            str_buydetail.keisyo = BlankCheckValue(cls_customer1.Ckeisyo, cmn.cmnModule.TypeS)
+                            str_buydetail.Customer_name = BlankCheckValue(cls_customer1.Cname, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_kana = BlankCheckValue(cls_customer1.Ckana, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_zip = BlankCheckValue(cls_customer1.Czip, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_add1 = BlankCheckValue(cls_customer1.Cadd1, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_add2 = BlankCheckValue(cls_customer1.Cadd2, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_add3 = BlankCheckValue(cls_customer1.Cadd3, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_tel = BlankCheckValue(cls_customer1.Ctel, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_fax = BlankCheckValue(cls_customer1.Cfax, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_keitai = BlankCheckValue(cls_customer1.Ckeitai, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_email = BlankCheckValue(cls_customer1.Cemail, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_tel2 = BlankCheckValue(cls_customer1.Ctel2, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.Customer_name2 = BlankCheckValue(cls_customer1.Cname2, cmn.cmnModule.TypeS.Str)
+                            str_buydetail.keisyo = BlankCheckValue(cls_customer1.Ckeisyo, cmn.cmnModule.TypeS.Str)
                         Case 2
 
                             '届け先名称のチェック
@@ -1032,7 +1032,7 @@ Partial Public Class frm_import_tyumon
                                     MessageBox.Show("届け先名が指定されていません")
                                     Return False
                                 Else
-                                    str_buydetail.Customer_name = BlankCheckValue(fps_import_Sheet1.Cells(13, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buydetail.Customer_name = BlankCheckValue(fps_import_Sheet1.Cells(13, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 End If
                             ElseIf fps_import_Sheet1.Cells(13, 1).Value = "-1" Then
 
@@ -1048,7 +1048,7 @@ Partial Public Class frm_import_tyumon
                                 MessageBox.Show("届け先名が指定されていません")
                                 Return False
                             Else
-                                str_buydetail.Customer_name = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(13, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                str_buydetail.Customer_name = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(13, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                             End If
 
                             '届け先TEL
@@ -1065,7 +1065,7 @@ Partial Public Class frm_import_tyumon
                                     MessageBox.Show("届け先TELが指定されていません")
                                     Return False
                                 Else
-                                    str_buydetail.Customer_tel = BlankCheckValue(fps_import_Sheet1.Cells(18, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buydetail.Customer_tel = BlankCheckValue(fps_import_Sheet1.Cells(18, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 End If
                             ElseIf fps_import_Sheet1.Cells(18, 1).Value = "-1" Then
                                 'ファイル上の列を指定されていない場合は
@@ -1080,7 +1080,7 @@ Partial Public Class frm_import_tyumon
                                 MessageBox.Show("届け先TELが指定されていません")
                                 Return False
                             Else
-                                str_buydetail.Customer_tel = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(18, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                str_buydetail.Customer_tel = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(18, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                             End If
 
                             str_buydetail.Customer_tel = StrConv(str_buydetail.Customer_tel, vbNarrow).Trim
@@ -1102,49 +1102,49 @@ Partial Public Class frm_import_tyumon
                             '届け先から住所まではこの順番で無ければマスタ検索や登録の時の筋が悪い
                             If Not CheckCustomer(str_buydetail.Customer_name, str_buydetail.Customer_tel, str_buydetail.Customer_id, cn, dbtran, Nothing, str_buydetail) Then
                                 If CBool(fps_import_Sheet1.Cells(14, 0).Value) = True Then
-                                    str_buydetail.Customer_zip = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(14, 2).Value, cmn.cmnModule.TypeS).ToString, vbNarrow).Replace("-", "").Trim
+                                    str_buydetail.Customer_zip = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(14, 2).Value, cmn.cmnModule.TypeS.Str).ToString, vbNarrow).Replace("-", "").Trim
                                 ElseIf fps_import_Sheet1.Cells(14, 1).Value <> "-1" Then
-                                    str_buydetail.Customer_zip = StrConv(BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(14, 1).Value).Value, cmn.cmnModule.TypeS).ToString, vbNarrow).Replace("-", "").Trim
+                                    str_buydetail.Customer_zip = StrConv(BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(14, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString, vbNarrow).Replace("-", "").Trim
                                 Else
                                     str_buydetail.Customer_zip = ""
                                 End If
 
                                 If CBool(fps_import_Sheet1.Cells(15, 0).Value) = True Then
-                                    str_buydetail.Customer_add1 = BlankCheckValue(fps_import_Sheet1.Cells(15, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buydetail.Customer_add1 = BlankCheckValue(fps_import_Sheet1.Cells(15, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 ElseIf fps_import_Sheet1.Cells(15, 1).Value <> "-1" Then
-                                    str_buydetail.Customer_add1 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(15, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buydetail.Customer_add1 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(15, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                                 Else
                                     str_buydetail.Customer_add1 = ""
                                 End If
 
                                 If CBool(fps_import_Sheet1.Cells(16, 0).Value) = True Then
-                                    str_buydetail.Customer_add2 = BlankCheckValue(fps_import_Sheet1.Cells(16, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buydetail.Customer_add2 = BlankCheckValue(fps_import_Sheet1.Cells(16, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 ElseIf fps_import_Sheet1.Cells(16, 1).Value <> "-1" Then
-                                    str_buydetail.Customer_add2 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(16, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buydetail.Customer_add2 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(16, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                                 Else
                                     str_buydetail.Customer_add2 = ""
                                 End If
 
                                 If CBool(fps_import_Sheet1.Cells(17, 0).Value) = True Then
-                                    str_buydetail.Customer_name2 = BlankCheckValue(fps_import_Sheet1.Cells(17, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buydetail.Customer_name2 = BlankCheckValue(fps_import_Sheet1.Cells(17, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 ElseIf fps_import_Sheet1.Cells(17, 1).Value <> "-1" Then
-                                    str_buydetail.Customer_name2 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(17, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buydetail.Customer_name2 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(17, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                                 Else
                                     str_buydetail.Customer_name2 = ""
                                 End If
 
                                 If CBool(fps_import_Sheet1.Cells(19, 0).Value) = True Then
-                                    str_buydetail.Customer_fax = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(19, 2).Value, cmn.cmnModule.TypeS).ToString, vbNarrow).Trim
+                                    str_buydetail.Customer_fax = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(19, 2).Value, cmn.cmnModule.TypeS.Str).ToString, vbNarrow).Trim
                                 ElseIf fps_import_Sheet1.Cells(19, 1).Value <> "-1" Then
-                                    str_buydetail.Customer_fax = StrConv(BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(19, 1).Value).Value, cmn.cmnModule.TypeS).ToString, vbNarrow).Trim
+                                    str_buydetail.Customer_fax = StrConv(BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(19, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString, vbNarrow).Trim
                                 Else
                                     str_buydetail.Customer_fax = ""
                                 End If
 
                                 If CBool(fps_import_Sheet1.Cells(20, 0).Value) = True Then
-                                    str_buydetail.Customer_keitai = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(20, 2).Value, cmn.cmnModule.TypeS).ToString, vbNarrow).Trim
+                                    str_buydetail.Customer_keitai = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(20, 2).Value, cmn.cmnModule.TypeS.Str).ToString, vbNarrow).Trim
                                 ElseIf fps_import_Sheet1.Cells(20, 1).Value <> "-1" Then
-                                    str_buydetail.Customer_keitai = StrConv(BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(20, 1).Value).Value, cmn.cmnModule.TypeS).ToString, vbNarrow).Trim
+                                    str_buydetail.Customer_keitai = StrConv(BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(20, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString, vbNarrow).Trim
                                 Else
                                     str_buydetail.Customer_keitai = ""
                                 End If
@@ -1199,27 +1199,27 @@ Partial Public Class frm_import_tyumon
 
                                 'データがあるものは画面で入力されてものを上書きする 2018/03/14
                                 If CBool(fps_import_Sheet1.Cells(14, 0).Value) = True Then
-                                    str_buydetail.Customer_zip = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(14, 2).Value, cmn.cmnModule.TypeS).ToString, vbNarrow).Replace("-", "").Trim
+                                    str_buydetail.Customer_zip = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(14, 2).Value, cmn.cmnModule.TypeS.Str).ToString, vbNarrow).Replace("-", "").Trim
                                 End If
 
                                 If CBool(fps_import_Sheet1.Cells(15, 0).Value) = True Then
-                                    str_buydetail.Customer_add1 = BlankCheckValue(fps_import_Sheet1.Cells(15, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buydetail.Customer_add1 = BlankCheckValue(fps_import_Sheet1.Cells(15, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 End If
 
                                 If CBool(fps_import_Sheet1.Cells(16, 0).Value) = True Then
-                                    str_buydetail.Customer_add2 = BlankCheckValue(fps_import_Sheet1.Cells(16, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buydetail.Customer_add2 = BlankCheckValue(fps_import_Sheet1.Cells(16, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 End If
 
                                 If CBool(fps_import_Sheet1.Cells(17, 0).Value) = True Then
-                                    str_buydetail.Customer_name2 = BlankCheckValue(fps_import_Sheet1.Cells(17, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buydetail.Customer_name2 = BlankCheckValue(fps_import_Sheet1.Cells(17, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 End If
 
                                 If CBool(fps_import_Sheet1.Cells(19, 0).Value) = True Then
-                                    str_buydetail.Customer_fax = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(19, 2).Value, cmn.cmnModule.TypeS).ToString, vbNarrow).Trim
+                                    str_buydetail.Customer_fax = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(19, 2).Value, cmn.cmnModule.TypeS.Str).ToString, vbNarrow).Trim
                                 End If
 
                                 If CBool(fps_import_Sheet1.Cells(20, 0).Value) = True Then
-                                    str_buydetail.Customer_keitai = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(20, 2).Value, cmn.cmnModule.TypeS).ToString, vbNarrow).Trim
+                                    str_buydetail.Customer_keitai = StrConv(BlankCheckValue(fps_import_Sheet1.Cells(20, 2).Value, cmn.cmnModule.TypeS.Str).ToString, vbNarrow).Trim
                                 End If
 
                                 Dim ue_add1 As String = ""
@@ -1229,12 +1229,12 @@ Partial Public Class frm_import_tyumon
                                 ' Same UpdateAdd handling as the sender branch; a fixed second
                                 ' line alone goes into add3 as well.
                                 If CBool(fps_import_Sheet1.Cells(15, 0).Value) = True Then
-                                    UpdateAdd(str_buydetail.Customer_zip, BlankCheckValue(str_buydetail.Customer_add1, cmn.cmnModule.TypeS).ToString, BlankCheckValue(str_buydetail.Customer_add2, cmn.cmnModule.TypeS).ToString, ue_add1, ue_add2, ue_yubin, cn, dbtran)
+                                    UpdateAdd(str_buydetail.Customer_zip, BlankCheckValue(str_buydetail.Customer_add1, cmn.cmnModule.TypeS.Str).ToString, BlankCheckValue(str_buydetail.Customer_add2, cmn.cmnModule.TypeS.Str).ToString, ue_add1, ue_add2, ue_yubin, cn, dbtran)
                                     str_buydetail.Customer_add1 = ue_add1
                                     str_buydetail.Customer_add2 = ue_add2
                                     str_buydetail.Customer_add3 = ue_yubin
                                 ElseIf CBool(fps_import_Sheet1.Cells(16, 0).Value) = True Then
-                                    str_buydetail.Customer_add3 = BlankCheckValue(fps_import_Sheet1.Cells(16, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buydetail.Customer_add3 = BlankCheckValue(fps_import_Sheet1.Cells(16, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 End If
 
                                 'フリー入力対応　add 2017/02/20
@@ -1309,7 +1309,7 @@ Partial Public Class frm_import_tyumon
 
                     'シート列２１　商品ID1
                     If CBool(fps_import_Sheet1.Cells(21, 0).Value) = True Then
-                        str_buydetail.syohin_id1 = BlankCheckValue(fps_import_Sheet1.Cells(21, 2).Value, cmn.cmnModule.TypeS).ToString
+                        str_buydetail.syohin_id1 = BlankCheckValue(fps_import_Sheet1.Cells(21, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                     ElseIf fps_import_Sheet1.Cells(21, 1).Value = "-1" Then
                         dbtran.Rollback()                   'トランザクションロールバック
                         If cn.State = ConnectionState.Open Then     '2019/11/05 openのみ
@@ -1321,7 +1321,7 @@ Partial Public Class frm_import_tyumon
                         MessageBox.Show("商品CDが指定されていません")
                         Return False
                     ElseIf fps_import_Sheet1.Cells(21, 1).Value <> "-1" Then
-                        str_buydetail.syohin_id1 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(21, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                        str_buydetail.syohin_id1 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(21, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                     Else
                         str_buydetail.syohin_id1 = ""
                     End If
@@ -1349,7 +1349,7 @@ Partial Public Class frm_import_tyumon
                         Select Case fps_import_Sheet1.Cells(22, 0).Value
                             Case 0
                                 If fps_import_Sheet1.Cells(22, 1).Value <> "-1" Then
-                                    str_buydetail.syohin_name1 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(22, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buydetail.syohin_name1 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(22, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                                 Else
                                     str_buydetail.syohin_name1 = ""
                                 End If
@@ -1368,7 +1368,7 @@ Partial Public Class frm_import_tyumon
                             Case 1
                                 str_buydetail.syohin_name1 = cls_syohin.syohinname
                             Case 2
-                                str_buydetail.syohin_name1 = BlankCheckValue(fps_import_Sheet1.Cells(22, 2).Value, cmn.cmnModule.TypeS).ToString
+                                str_buydetail.syohin_name1 = BlankCheckValue(fps_import_Sheet1.Cells(22, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                 If str_buydetail.syohin_name1.Length > 50 Then
                                     cls_customer1.Dispose()             'Cls_customer
                                     dbtran.Rollback()                   'トランザクションロールバック
@@ -1387,7 +1387,7 @@ Partial Public Class frm_import_tyumon
                         Select Case fps_import_Sheet1.Cells(23, 0).Value
                             Case 0
                                 If fps_import_Sheet1.Cells(23, 1).Value <> "-1" Then
-                                    str_buydetail.Syohin_tanka1 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(23, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buydetail.Syohin_tanka1 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(23, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                                 Else
                                     str_buydetail.Syohin_tanka1 = "0"
                                 End If
@@ -1422,7 +1422,7 @@ Partial Public Class frm_import_tyumon
 
                     'シート列２５　商品数量1
                     If CBool(fps_import_Sheet1.Cells(24, 0).Value) = True Then
-                        str_buydetail.Syohin_su1 = BlankCheckValue(fps_import_Sheet1.Cells(24, 2).Value, cmn.cmnModule.TypeS).ToString
+                        str_buydetail.Syohin_su1 = BlankCheckValue(fps_import_Sheet1.Cells(24, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                     ElseIf fps_import_Sheet1.Cells(24, 1).Value = "-1" Then
                         dbtran.Rollback()                   'トランザクションロールバック
                         If cn.State = ConnectionState.Open Then     '2019/11/05 openのみ
@@ -1434,7 +1434,7 @@ Partial Public Class frm_import_tyumon
                         MessageBox.Show("商品数量が指定されていません")
                         Return False
                     ElseIf fps_import_Sheet1.Cells(24, 1).Value <> "-1" Then
-                        str_buydetail.Syohin_su1 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(24, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                        str_buydetail.Syohin_su1 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(24, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                     Else
                         str_buydetail.Syohin_su1 = "1"
                     End If
@@ -1488,7 +1488,7 @@ Partial Public Class frm_import_tyumon
                     Select Case fps_import_Sheet1.Cells(25, 0).Value
                         Case 0
                             If fps_import_Sheet1.Cells(25, 1).Value <> "-1" Then
-                                str_buydetail.Syohin_amount1 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(25, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                str_buydetail.Syohin_amount1 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(25, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                             Else
                                 str_buydetail.Syohin_amount1 = "0"
                             End If
@@ -1539,9 +1539,9 @@ Partial Public Class frm_import_tyumon
                     ' Product 2 is optional. With no id, all its fields are zeroed and it adds no
                     ' weight.
                     If CBool(fps_import_Sheet1.Cells(26, 0).Value) = True Then
-                        str_buydetail.syohin_id2 = BlankCheckValue(fps_import_Sheet1.Cells(26, 2).Value, cmn.cmnModule.TypeS).ToString
+                        str_buydetail.syohin_id2 = BlankCheckValue(fps_import_Sheet1.Cells(26, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                     ElseIf fps_import_Sheet1.Cells(26, 1).Value <> "-1" Then
-                        str_buydetail.syohin_id2 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(26, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                        str_buydetail.syohin_id2 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(26, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                     Else
                         str_buydetail.syohin_id2 = ""
                     End If
@@ -1555,7 +1555,7 @@ Partial Public Class frm_import_tyumon
                             Select Case fps_import_Sheet1.Cells(27, 0).Value
                                 Case 0
                                     If fps_import_Sheet1.Cells(27, 1).Value <> "-1" Then
-                                        str_buydetail.syohin_name2 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(27, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                        str_buydetail.syohin_name2 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(27, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                                     Else
                                         str_buydetail.syohin_name2 = ""
                                     End If
@@ -1574,7 +1574,7 @@ Partial Public Class frm_import_tyumon
                                 Case 1
                                     str_buydetail.syohin_name2 = cls_syohin.syohinname
                                 Case 2
-                                    str_buydetail.syohin_name2 = BlankCheckValue(fps_import_Sheet1.Cells(27, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buydetail.syohin_name2 = BlankCheckValue(fps_import_Sheet1.Cells(27, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                     If str_buydetail.syohin_name2.Length > 50 Then
                                         cls_customer1.Dispose()             'Cls_customer
                                         dbtran.Rollback()                   'トランザクションロールバック
@@ -1592,7 +1592,7 @@ Partial Public Class frm_import_tyumon
                             Select Case fps_import_Sheet1.Cells(28, 0).Value
                                 Case 0
                                     If fps_import_Sheet1.Cells(28, 1).Value <> "-1" Then
-                                        str_buydetail.Syohin_tanka2 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(28, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                        str_buydetail.Syohin_tanka2 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(28, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                                     Else
                                         str_buydetail.Syohin_tanka2 = "0"
                                     End If
@@ -1632,9 +1632,9 @@ Partial Public Class frm_import_tyumon
                         'シート列３９　商品数量2
 
                         If CBool(fps_import_Sheet1.Cells(29, 0).Value) = True Then
-                            str_buydetail.Syohin_su2 = BlankCheckValue(fps_import_Sheet1.Cells(29, 2).Value, cmn.cmnModule.TypeS).ToString
+                            str_buydetail.Syohin_su2 = BlankCheckValue(fps_import_Sheet1.Cells(29, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                         ElseIf fps_import_Sheet1.Cells(29, 1).Value <> "-1" Then
-                            str_buydetail.Syohin_su2 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(29, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                            str_buydetail.Syohin_su2 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(29, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                         Else
                             str_buydetail.Syohin_su2 = "0"
                         End If
@@ -1692,7 +1692,7 @@ Partial Public Class frm_import_tyumon
                     Select Case fps_import_Sheet1.Cells(30, 0).Value
                         Case 0
                             If fps_import_Sheet1.Cells(30, 1).Value <> "-1" Then
-                                str_buydetail.Syohin_amount2 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(30, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                str_buydetail.Syohin_amount2 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(30, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                             Else
                                 str_buydetail.Syohin_amount2 = "0"
                             End If
@@ -1739,9 +1739,9 @@ Partial Public Class frm_import_tyumon
                     ' Product 3 follows the same rules as product 2, including zeroed fields when
                     ' no id is given.
                     If CBool(fps_import_Sheet1.Cells(31, 0).Value) = True Then
-                        str_buydetail.syohin_id3 = BlankCheckValue(fps_import_Sheet1.Cells(31, 2).Value, cmn.cmnModule.TypeS).ToString
+                        str_buydetail.syohin_id3 = BlankCheckValue(fps_import_Sheet1.Cells(31, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                     ElseIf fps_import_Sheet1.Cells(31, 1).Value <> "-1" Then
-                        str_buydetail.syohin_id3 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(31, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                        str_buydetail.syohin_id3 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(31, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                     Else
                         str_buydetail.syohin_id3 = ""
                     End If
@@ -1752,7 +1752,7 @@ Partial Public Class frm_import_tyumon
                             Select Case fps_import_Sheet1.Cells(32, 0).Value
                                 Case 0
                                     If fps_import_Sheet1.Cells(32, 1).Value <> "-1" Then
-                                        str_buydetail.syohin_name3 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(32, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                        str_buydetail.syohin_name3 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(32, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                                     Else
                                         str_buydetail.syohin_name3 = ""
                                     End If
@@ -1771,7 +1771,7 @@ Partial Public Class frm_import_tyumon
                                 Case 1
                                     str_buydetail.syohin_name3 = cls_syohin.syohinname
                                 Case 2
-                                    str_buydetail.syohin_name3 = BlankCheckValue(fps_import_Sheet1.Cells(32, 2).Value, cmn.cmnModule.TypeS).ToString
+                                    str_buydetail.syohin_name3 = BlankCheckValue(fps_import_Sheet1.Cells(32, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                                     If str_buydetail.syohin_name3.Length > 50 Then
                                         cls_customer1.Dispose()             'Cls_customer
                                         dbtran.Rollback()                   'トランザクションロールバック
@@ -1789,7 +1789,7 @@ Partial Public Class frm_import_tyumon
                             Select Case fps_import_Sheet1.Cells(33, 0).Value
                                 Case 0
                                     If fps_import_Sheet1.Cells(33, 1).Value <> "-1" Then
-                                        str_buydetail.Syohin_tanka3 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(33, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                        str_buydetail.Syohin_tanka3 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(33, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                                     Else
                                         str_buydetail.Syohin_tanka3 = "0"
                                     End If
@@ -1826,9 +1826,9 @@ Partial Public Class frm_import_tyumon
                         End If
                         'シート列４４　商品数量3
                         If CBool(fps_import_Sheet1.Cells(34, 0).Value) = True Then
-                            str_buydetail.Syohin_su3 = BlankCheckValue(fps_import_Sheet1.Cells(34, 2).Value, cmn.cmnModule.TypeS).ToString
+                            str_buydetail.Syohin_su3 = BlankCheckValue(fps_import_Sheet1.Cells(34, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                         ElseIf fps_import_Sheet1.Cells(34, 1).Value <> "-1" Then
-                            str_buydetail.Syohin_su3 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(34, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                            str_buydetail.Syohin_su3 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(34, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                         Else
                             str_buydetail.Syohin_su3 = "0"
                         End If
@@ -1886,7 +1886,7 @@ Partial Public Class frm_import_tyumon
                     Select Case fps_import_Sheet1.Cells(35, 0).Value
                         Case 0
                             If fps_import_Sheet1.Cells(35, 1).Value <> "-1" Then
-                                str_buydetail.Syohin_amount3 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(35, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                str_buydetail.Syohin_amount3 = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(35, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                             Else
                                 str_buydetail.Syohin_amount3 = "0"
                             End If
@@ -1931,9 +1931,9 @@ Partial Public Class frm_import_tyumon
 
                     '2019/03/14 送り状種類については無しを許さない
                     If CBool(fps_import_Sheet1.Cells(38, 0).Value) = True Then
-                        str_buydetail.dentype = BlankCheckValue(fps_import_Sheet1.Cells(38, 2).Value, cmn.cmnModule.TypeS).ToString
+                        str_buydetail.dentype = BlankCheckValue(fps_import_Sheet1.Cells(38, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                     ElseIf fps_import_Sheet1.Cells(38, 1).Value <> "-1" Then
-                        str_buydetail.dentype = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(38, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                        str_buydetail.dentype = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(38, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                     Else
                         dbtran.Rollback()                   'トランザクションロールバック
                         If cn.State = ConnectionState.Open Then     '2019/11/05 openのみ
@@ -1968,7 +1968,7 @@ Partial Public Class frm_import_tyumon
 
                     ' print_su_koguti is 1 when the slip type has a non-blank Koguti, and 0
                     ' otherwise.
-                    If BlankCheckValue(Koguti, cmn.cmnModule.TypeS).ToString() <> "" Then
+                    If BlankCheckValue(Koguti, cmn.cmnModule.TypeS.Str).ToString() <> "" Then
                         Print_su_koguti = 1
                     End If
                     cls_Dentype.Dispose()
@@ -1978,9 +1978,9 @@ Partial Public Class frm_import_tyumon
                     ' Cool flag: a fixed value is taken as is. A file value other than "0", "1" or
                     ' "2" becomes "0", and an unmapped flag is "0".
                     If CBool(fps_import_Sheet1.Cells(39, 0).Value) = True Then
-                        str_buydetail.coolsoryo = BlankCheckValue(fps_import_Sheet1.Cells(39, 2).Value, cmn.cmnModule.TypeS).ToString
+                        str_buydetail.coolsoryo = BlankCheckValue(fps_import_Sheet1.Cells(39, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                     ElseIf fps_import_Sheet1.Cells(39, 1).Value <> "-1" Then
-                        str_buydetail.coolsoryo = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(39, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                        str_buydetail.coolsoryo = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(39, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                         'ADD 2019/02/28　仮で数値チェックを行う
                         Select Case str_buydetail.coolsoryo
                             Case "0", "1", "2"
@@ -2001,13 +2001,13 @@ Partial Public Class frm_import_tyumon
                             If fps_import_Sheet1.Cells(40, 1).Value <> "-1" Then
                                 ' Text from the file is stored unchecked. A value with a decimal
                                 ' point later adds 0 to the billing total.
-                                str_buydetail.Soryo = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(40, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                                str_buydetail.Soryo = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(40, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                             Else
                                 str_buydetail.Soryo = "0"
                             End If
                         Case 1
                             ' Mode 1 here is the fixed value in column 2, not a computed fee.
-                            str_buydetail.Soryo = BlankCheckValue(fps_import_Sheet1.Cells(40, 2).Value, cmn.cmnModule.TypeS).ToString
+                            str_buydetail.Soryo = BlankCheckValue(fps_import_Sheet1.Cells(40, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                         Case 2
                             cls_syohin = New cls.Cls_syohin
                             ' Runs inside the transaction, using delivery add1 and the weight
@@ -2034,14 +2034,14 @@ Partial Public Class frm_import_tyumon
                     ' Date.FromOADate and rewritten as "yyyy/MM/dd". Anything else leaves the date
                     ' unset; it never stops the import.
                     If CBool(fps_import_Sheet1.Cells(36, 0).Value) = True Then
-                        str_buydetail.haitatsu_kibo_dt = BlankCheckValue(fps_import_Sheet1.Cells(36, 2).Value, cmn.cmnModule.TypeS).ToString
+                        str_buydetail.haitatsu_kibo_dt = BlankCheckValue(fps_import_Sheet1.Cells(36, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                         Try
                             Dim ue_haisou_dt As Date = Convert.ToDateTime(str_buydetail.haitatsu_kibo_dt)
                         Catch ex As Exception
                             str_buydetail.haitatsu_kibo_dt = Nothing
                         End Try
                     ElseIf fps_import_Sheet1.Cells(36, 1).Value <> "-1" Then
-                        str_buydetail.haitatsu_kibo_dt = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(36, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                        str_buydetail.haitatsu_kibo_dt = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(36, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                         Try
                             Dim ue_haisou_dt As Date
                             If IsDate(str_buydetail.haitatsu_kibo_dt) Then
@@ -2061,17 +2061,17 @@ Partial Public Class frm_import_tyumon
 
                     ' Delivery time is copied as text without checks; unmapped means Nothing.
                     If CBool(fps_import_Sheet1.Cells(37, 0).Value) = True Then
-                        str_buydetail.kibo_jikan = BlankCheckValue(fps_import_Sheet1.Cells(37, 2).Value, cmn.cmnModule.TypeS).ToString
+                        str_buydetail.kibo_jikan = BlankCheckValue(fps_import_Sheet1.Cells(37, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                     ElseIf fps_import_Sheet1.Cells(37, 1).Value <> "-1" Then
-                        str_buydetail.kibo_jikan = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(37, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                        str_buydetail.kibo_jikan = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(37, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                     Else
                         str_buydetail.kibo_jikan = Nothing
                     End If
                     ' tekiyo_cd is copied as text without checks; unmapped means Nothing.
                     If CBool(fps_import_Sheet1.Cells(41, 0).Value) = True Then
-                        str_buydetail.tekiyo_cd = BlankCheckValue(fps_import_Sheet1.Cells(41, 2).Value, cmn.cmnModule.TypeS).ToString
+                        str_buydetail.tekiyo_cd = BlankCheckValue(fps_import_Sheet1.Cells(41, 2).Value, cmn.cmnModule.TypeS.Str).ToString
                     ElseIf fps_import_Sheet1.Cells(41, 1).Value <> "-1" Then
-                        str_buydetail.tekiyo_cd = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(41, 1).Value).Value, cmn.cmnModule.TypeS).ToString
+                        str_buydetail.tekiyo_cd = BlankCheckValue(fps_sheet.Cells(DataCnt, fps_import_Sheet1.Cells(41, 1).Value).Value, cmn.cmnModule.TypeS.Str).ToString
                     Else
                         str_buydetail.tekiyo_cd = Nothing
                     End If

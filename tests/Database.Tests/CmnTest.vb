@@ -10,7 +10,7 @@ Public Class CmnTest
     Public Sub BlankCheckValueGivesEmptyTextOrZeroByKind()
         For Each blank In {Nothing, DBNull.Value, ""}
             Assert.Equal("", BlankCheckValue(blank))
-            Assert.Equal("", BlankCheckValue(blank, TypeS))
+            Assert.Equal("", BlankCheckValue(blank, TypeS.Str))
             Assert.Equal("", BlankCheckValue(blank, TypeS.Str))
             Assert.Equal("", BlankCheckValue(blank, TypeS.Str))
             Assert.Equal(0, BlankCheckValue(blank, TypeS.Num))
@@ -20,7 +20,7 @@ Public Class CmnTest
         Assert.Equal("abc", BlankCheckValue("abc", TypeS.Num))
         Assert.Equal("12.5", BlankCheckValue(12.5D, TypeS.Str))
         Assert.Equal(12.5D, BlankCheckValue(12.5D, TypeS.Num))
-        Assert.Equal("0", BlankCheckValue(0, TypeS))
+        Assert.Equal("0", BlankCheckValue(0, TypeS.Str))
     End Sub
 
     <Fact>
