@@ -182,28 +182,28 @@ Public Class DMSyohin
 
         Try
             ' Unparsable input becomes 0 instead of stopping the print.
-            dmx = BlankCheckValue(txt_left.Text, TypeN)
+            dmx = BlankCheckValue(txt_left.Text, TypeS.Num)
         Catch ex As Exception
             dmx = 0
         End Try
         Try
-            dmy = BlankCheckValue(txt_top.Text, TypeN)
+            dmy = BlankCheckValue(txt_top.Text, TypeS.Num)
         Catch ex As Exception
             dmy = 0
         End Try
         Try
-            dmymargin = BlankCheckValue(txt_ymargin.Text, TypeN)
+            dmymargin = BlankCheckValue(txt_ymargin.Text, TypeS.Num)
         Catch ex As Exception
             dmymargin = 0
         End Try
         Try
             ' With no assignment in the Catch, a failed parse keeps the field's previous value,
             ' while the saved setting below falls back to 0.
-            dmymargin2 = BlankCheckValue(txt_ymargin2.Text, TypeN)
+            dmymargin2 = BlankCheckValue(txt_ymargin2.Text, TypeS.Num)
         Catch ex As Exception
         End Try
         Try
-            dmymargin3 = BlankCheckValue(txt_ymargin3.Text, TypeN)
+            dmymargin3 = BlankCheckValue(txt_ymargin3.Text, TypeS.Num)
         Catch ex As Exception
         End Try
 
@@ -219,12 +219,12 @@ Public Class DMSyohin
         My.Settings.SYO3FONT = fc.ConvertToString(font3)
         My.Settings.SYO4FONT = fc.ConvertToString(font4)
         Try
-            My.Settings.dm_left = BlankCheckValue(txt_left.Text, TypeN)
+            My.Settings.dm_left = BlankCheckValue(txt_left.Text, TypeS.Num)
         Catch ex As Exception
             My.Settings.dm_left = 0
         End Try
         Try
-            My.Settings.dm_top = BlankCheckValue(txt_top.Text, TypeN)
+            My.Settings.dm_top = BlankCheckValue(txt_top.Text, TypeS.Num)
         Catch ex As Exception
             My.Settings.dm_top = 0
         End Try
@@ -233,17 +233,17 @@ Public Class DMSyohin
         My.Settings.denSYO3 = ExTextBox3.Text
         My.Settings.denSYO4 = ExTextBox4.Text
         Try
-            My.Settings.dm_ymargin = BlankCheckValue(txt_ymargin.Text, TypeN)
+            My.Settings.dm_ymargin = BlankCheckValue(txt_ymargin.Text, TypeS.Num)
         Catch ex As Exception
             My.Settings.dm_ymargin = 0
         End Try
         Try
-            My.Settings.dm_ymargin2 = BlankCheckValue(txt_ymargin2.Text, TypeN)
+            My.Settings.dm_ymargin2 = BlankCheckValue(txt_ymargin2.Text, TypeS.Num)
         Catch ex As Exception
             My.Settings.dm_ymargin2 = 0
         End Try
         Try
-            My.Settings.dm_ymargin3 = BlankCheckValue(txt_ymargin3.Text, TypeN)
+            My.Settings.dm_ymargin3 = BlankCheckValue(txt_ymargin3.Text, TypeS.Num)
         Catch ex As Exception
             My.Settings.dm_ymargin3 = 0
         End Try

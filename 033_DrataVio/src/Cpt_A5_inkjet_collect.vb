@@ -612,19 +612,19 @@ Public Class Cpt_A5_inkjet_collect
             If ds_row.Item("print_flg1").ToString() = "1" Then
                 ' Each product line shows " × n" only when the quantity is not 0. Lines are joined
                 ' with CrLf, with no leading break when earlier lines were skipped.
-                tmp1 = BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(ds_row.Item("Syohin_su1"), TypeI) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su1"), TypeI).ToString()), TypeS.Str)
+                tmp1 = BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(ds_row.Item("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su1"), TypeS.Num).ToString()), TypeS.Str)
             End If
             If ds_row.Item("print_flg2").ToString() = "1" Then
                 If tmp1 <> "" Then
                     tmp1 &= vbCrLf
                 End If
-                tmp1 = tmp1 + BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(ds_row.Item("Syohin_su2"), TypeI) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su2"), TypeI).ToString()), TypeS.Str)
+                tmp1 = tmp1 + BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(ds_row.Item("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su2"), TypeS.Num).ToString()), TypeS.Str)
             End If
             If ds_row.Item("print_flg3").ToString() = "1" Then
                 If tmp1 <> "" Then
                     tmp1 &= vbCrLf
                 End If
-                tmp1 = tmp1 + BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(ds_row.Item("Syohin_su3"), TypeI) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su3"), TypeI).ToString()), TypeS.Str)
+                tmp1 = tmp1 + BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(ds_row.Item("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su3"), TypeS.Num).ToString()), TypeS.Str)
             End If
             drawdata.stringLT(tmp1, Ax + 1.6, Ay + 5.5, 12, 4, 1.35)
             drawdata.stringLT(tmp1, Ax + 1.6, Ay + 5.6 + 7.4, 12, 7, 0.8)
@@ -893,18 +893,18 @@ Public Class Cpt_A5_inkjet_collect
             ' Here each product has its own fixed position, so a skipped product leaves a gap
             ' rather than closing up.
             If ds_row.Item("print_flg1").ToString() = "1" Then
-                tmp1 = BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(ds_row.Item("Syohin_su1"), TypeI) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su1"), TypeI).ToString()), TypeS.Str)
+                tmp1 = BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(ds_row.Item("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su1"), TypeS.Num).ToString()), TypeS.Str)
                 drawdata.stringLT(tmp1, Ax + 11.6, Ay + 4.4, 8, 8, 0.5)
             End If
 
             tmp1 = ""
             If ds_row.Item("print_flg2").ToString() = "1" Then
-                tmp1 = BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(ds_row.Item("Syohin_su2"), TypeI) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su2"), TypeI).ToString()), TypeS.Str)
+                tmp1 = BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(ds_row.Item("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su2"), TypeS.Num).ToString()), TypeS.Str)
                 drawdata.stringLT(tmp1, Ax + 11.6, Ay + 4.7, 8, 8, 0.5)
             End If
             tmp1 = ""
             If ds_row.Item("print_flg3").ToString() = "1" Then
-                tmp1 = BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(ds_row.Item("Syohin_su3"), TypeI) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su3"), TypeI).ToString()), TypeS.Str)
+                tmp1 = BlankCheckValue(BlankCheckValue(ds_row.Item("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(ds_row.Item("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(ds_row.Item("Syohin_su3"), TypeS.Num).ToString()), TypeS.Str)
                 drawdata.stringLT(tmp1, Ax + 11.6, Ay + 5.0, 8, 4, 0.3)
             End If
             tmp1 = ""

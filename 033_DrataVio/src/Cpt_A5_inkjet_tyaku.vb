@@ -614,7 +614,7 @@ Public Class Cpt_A5_inkjet_tyaku
                 ' gives "name × 3".
                 soTEL = BlankCheckValue( _
                     BlankCheckValue(dtr.Item("syohin_name1"), TypeS.Str) _
-                    & IIf(BlankCheckValue(dtr.Item("Syohin_su1"), TypeM) = 0, "", " × " + BlankCheckValue(dtr.Item("Syohin_su1"), TypeM).ToString) _
+                    & IIf(BlankCheckValue(dtr.Item("Syohin_su1"), TypeS.Num) = 0, "", " × " + BlankCheckValue(dtr.Item("Syohin_su1"), TypeS.Num).ToString) _
                     , TypeS.Str)
             End If
             If dtr.Item("print_flg2").ToString = "1" Then
@@ -625,7 +625,7 @@ Public Class Cpt_A5_inkjet_tyaku
                 End If
                 soTEL = soTEL + BlankCheckValue( _
                     BlankCheckValue(dtr.Item("syohin_name2"), TypeS.Str) _
-                    & IIf(BlankCheckValue(dtr.Item("Syohin_su2"), TypeM) = 0, "", " × " + BlankCheckValue(dtr.Item("Syohin_su2"), TypeM).ToString) _
+                    & IIf(BlankCheckValue(dtr.Item("Syohin_su2"), TypeS.Num) = 0, "", " × " + BlankCheckValue(dtr.Item("Syohin_su2"), TypeS.Num).ToString) _
                     , TypeS.Str)
             End If
             If dtr.Item("print_flg3").ToString = "1" Then
@@ -634,7 +634,7 @@ Public Class Cpt_A5_inkjet_tyaku
                 End If
                 soTEL = soTEL + BlankCheckValue( _
                     BlankCheckValue(dtr.Item("syohin_name3"), TypeS.Str) _
-                    & IIf(BlankCheckValue(dtr.Item("Syohin_su3"), TypeM) = 0, "", " × " + BlankCheckValue(dtr.Item("Syohin_su3"), TypeM).ToString) _
+                    & IIf(BlankCheckValue(dtr.Item("Syohin_su3"), TypeS.Num) = 0, "", " × " + BlankCheckValue(dtr.Item("Syohin_su3"), TypeS.Num).ToString) _
                     , TypeS.Str)
             End If
             layout.stringLT(soTEL, jx + 1, jy + 7.1, 10, 10, 0.6)
@@ -918,7 +918,7 @@ Public Class Cpt_A5_inkjet_tyaku
             If dtr.Item("print_flg1").ToString = "1" Then
                 soTEL = BlankCheckValue( _
                     BlankCheckValue(dtr.Item("syohin_name1"), TypeS.Str) _
-                    & IIf(BlankCheckValue(dtr.Item("Syohin_su1"), TypeM) = 0, "", " × " + BlankCheckValue(dtr.Item("Syohin_su1"), TypeM).ToString) _
+                    & IIf(BlankCheckValue(dtr.Item("Syohin_su1"), TypeS.Num) = 0, "", " × " + BlankCheckValue(dtr.Item("Syohin_su1"), TypeS.Num).ToString) _
                     , TypeS.Str)
             End If
             If dtr.Item("print_flg2").ToString = "1" Then
@@ -927,7 +927,7 @@ Public Class Cpt_A5_inkjet_tyaku
                 End If
                 soTEL = soTEL + BlankCheckValue( _
                     BlankCheckValue(dtr.Item("syohin_name2"), TypeS.Str) _
-                    & IIf(BlankCheckValue(dtr.Item("Syohin_su2"), TypeM) = 0, "", " × " + BlankCheckValue(dtr.Item("Syohin_su2"), TypeM).ToString) _
+                    & IIf(BlankCheckValue(dtr.Item("Syohin_su2"), TypeS.Num) = 0, "", " × " + BlankCheckValue(dtr.Item("Syohin_su2"), TypeS.Num).ToString) _
                     , TypeS.Str)
             End If
             If dtr.Item("print_flg3").ToString = "1" Then
@@ -936,7 +936,7 @@ Public Class Cpt_A5_inkjet_tyaku
                 End If
                 soTEL = soTEL + BlankCheckValue( _
                     BlankCheckValue(dtr.Item("syohin_name3"), TypeS.Str) _
-                    & IIf(BlankCheckValue(dtr.Item("Syohin_su3"), TypeM) = 0, "", " × " + BlankCheckValue(dtr.Item("Syohin_su3"), TypeM).ToString) _
+                    & IIf(BlankCheckValue(dtr.Item("Syohin_su3"), TypeS.Num) = 0, "", " × " + BlankCheckValue(dtr.Item("Syohin_su3"), TypeS.Num).ToString) _
                     , TypeS.Str)
             End If
             layout.stringLT(soTEL, jx + 11.1, jy + 6.8, 8, 5.6, 0.6)

@@ -725,7 +725,7 @@ Public Class Cpt_A5_laser_b2w
 
             string_w = ""
             If r_data("print_flg1").ToString = "1" Then
-                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(r_data("Syohin_su1"), TypeI) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su1"), TypeI).ToString), TypeS.Str)
+                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(r_data("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                 list.stringLT(string_w, after_sx + 1.9, after_sy + 5.7, 10, 4, 0.45)
                 list.stringLT(string_w, after_sx + 1.95, after_sy + 5.7 + 7.4, 8, 7, 0.2)
 
@@ -739,7 +739,7 @@ Public Class Cpt_A5_laser_b2w
 
             string_w = ""
             If r_data("print_flg2").ToString = "1" Then
-                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(r_data("Syohin_su2"), TypeI) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su2"), TypeI).ToString), TypeS.Str)
+                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(r_data("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                 list.stringLT(string_w, after_sx + 1.9, after_sy + 6.1, 10, 4, 0.45)
 
                 list.stringLT(string_w, after_sx + 1.95, after_sy + 5.9 + 7.4, 8, 7, 0.2)
@@ -754,7 +754,7 @@ Public Class Cpt_A5_laser_b2w
 
             string_w = ""
             If r_data("print_flg3").ToString = "1" Then
-                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(r_data("Syohin_su3"), TypeI) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su3"), TypeI).ToString), TypeS.Str)
+                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(r_data("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
 
                 list.stringLT(string_w, after_sx + 1.9, after_sy + 6.5, 10, 4, 0.45)
 
@@ -1102,19 +1102,19 @@ Public Class Cpt_A5_laser_b2w
 
             string_w = ""
             If r_data("print_flg1").ToString = "1" Then
-                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(r_data("Syohin_su1"), TypeI) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su1"), TypeI).ToString), TypeS.Str)
+                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(r_data("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                 list.stringLT(string_w, after_sx + 11.9 + c_pt, after_sy + 5.5 + c_sagyo, 8, 5.6, 0.3)
             End If
 
             string_w = ""
             If r_data("print_flg2").ToString = "1" Then
-                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(r_data("Syohin_su2"), TypeI) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su2"), TypeI).ToString), TypeS.Str)
+                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(r_data("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
 
                 list.stringLT(string_w, after_sx + 11.9 + c_pt, after_sy + 5.8 + c_sagyo, 8, 5.6, 0.3)
             End If
             string_w = ""
             If r_data("print_flg3").ToString = "1" Then
-                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(r_data("Syohin_su3"), TypeI) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su3"), TypeI).ToString), TypeS.Str)
+                string_w = BlankCheckValue(BlankCheckValue(r_data("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(r_data("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(r_data("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                 list.stringLT(string_w, after_sx + 11.9 + c_pt, after_sy + 6.1 + c_sagyo, 8, 5.6, 0.3)
             End If
 

@@ -270,7 +270,7 @@ Partial Public Class Frm_import_mail
                 ' A price that cannot be converted is stored as 0 so that SyohinTanka stays
                 ' aligned by index with SyohinList.
                 Try
-                    SyohinTanka.Add(Convert.ToDecimal(BlankCheckValue(dr("tanka"), TypeM)))
+                    SyohinTanka.Add(Convert.ToDecimal(BlankCheckValue(dr("tanka"), TypeS.Num)))
                 Catch ex As Exception
                     SyohinTanka.Add(0)
                 End Try

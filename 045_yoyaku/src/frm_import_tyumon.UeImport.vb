@@ -1395,7 +1395,7 @@ Partial Public Class frm_import_tyumon
                                 str_buydetail.Syohin_tanka1 = cls_syohin.syohintanka
                             Case 2
                                 Try
-                                    str_buydetail.Syohin_tanka1 = Convert.ToDecimal(BlankCheckValue(fps_import_Sheet1.Cells(23, 2).Value, cmn.cmnModule.TypeN).ToString)
+                                    str_buydetail.Syohin_tanka1 = Convert.ToDecimal(BlankCheckValue(fps_import_Sheet1.Cells(23, 2).Value, cmn.cmnModule.TypeS.Num).ToString)
                                 Catch ex As Exception
                                     str_buydetail.Syohin_tanka1 = "0"
                                 End Try
@@ -1498,7 +1498,7 @@ Partial Public Class frm_import_tyumon
                             str_buydetail.Syohin_amount1 = (Syohin_tanka_int1 * Syohin_su_int1)
                         Case 2
                             Try
-                                str_buydetail.Syohin_amount1 = Convert.ToDecimal(BlankCheckValue(fps_import_Sheet1.Cells(25, 2).Value, cmn.cmnModule.TypeN).ToString)
+                                str_buydetail.Syohin_amount1 = Convert.ToDecimal(BlankCheckValue(fps_import_Sheet1.Cells(25, 2).Value, cmn.cmnModule.TypeS.Num).ToString)
                             Catch ex As Exception
                                 str_buydetail.Syohin_amount1 = "0"
                             End Try
@@ -1600,7 +1600,7 @@ Partial Public Class frm_import_tyumon
                                     str_buydetail.Syohin_tanka2 = cls_syohin.syohintanka
                                 Case 2
                                     Try
-                                        str_buydetail.Syohin_tanka2 = Convert.ToDecimal(BlankCheckValue(fps_import_Sheet1.Cells(28, 2).Value, cmn.cmnModule.TypeN).ToString)
+                                        str_buydetail.Syohin_tanka2 = Convert.ToDecimal(BlankCheckValue(fps_import_Sheet1.Cells(28, 2).Value, cmn.cmnModule.TypeS.Num).ToString)
                                     Catch ex As Exception
                                         str_buydetail.Syohin_tanka2 = "0"
                                     End Try
@@ -1700,7 +1700,7 @@ Partial Public Class frm_import_tyumon
                             str_buydetail.Syohin_amount2 = (syohin_tanka_int2 * Syohin_su_int2)
                         Case 2
                             Try
-                                str_buydetail.Syohin_amount2 = Convert.ToDecimal(BlankCheckValue(fps_import_Sheet1.Cells(30, 2).Value, cmn.cmnModule.TypeN).ToString)
+                                str_buydetail.Syohin_amount2 = Convert.ToDecimal(BlankCheckValue(fps_import_Sheet1.Cells(30, 2).Value, cmn.cmnModule.TypeS.Num).ToString)
                             Catch ex As Exception
                                 str_buydetail.Syohin_amount2 = "0"
                             End Try
@@ -1797,7 +1797,7 @@ Partial Public Class frm_import_tyumon
                                     str_buydetail.Syohin_tanka3 = cls_syohin.syohintanka
                                 Case 2
                                     Try
-                                        str_buydetail.Syohin_tanka3 = Convert.ToDecimal(BlankCheckValue(fps_import_Sheet1.Cells(33, 2).Value, cmn.cmnModule.TypeN).ToString)
+                                        str_buydetail.Syohin_tanka3 = Convert.ToDecimal(BlankCheckValue(fps_import_Sheet1.Cells(33, 2).Value, cmn.cmnModule.TypeS.Num).ToString)
                                     Catch ex As Exception
                                         str_buydetail.Syohin_tanka3 = "0"
                                     End Try
@@ -1894,7 +1894,7 @@ Partial Public Class frm_import_tyumon
                             str_buydetail.Syohin_amount3 = (syohin_tanka_int3 * Syohin_su_int3)
                         Case 2
                             Try
-                                str_buydetail.Syohin_amount3 = Convert.ToDecimal(BlankCheckValue(fps_import_Sheet1.Cells(35, 2).Value, cmn.cmnModule.TypeN).ToString)
+                                str_buydetail.Syohin_amount3 = Convert.ToDecimal(BlankCheckValue(fps_import_Sheet1.Cells(35, 2).Value, cmn.cmnModule.TypeS.Num).ToString)
                             Catch ex As Exception
                                 str_buydetail.Syohin_amount3 = "0"
                             End Try
