@@ -676,7 +676,7 @@ Public Class Cpt_A5_laser
             If MDr("print_flg1").ToString = "1" Then
                 ' A quantity of 0 prints the item name alone. Otherwise " × n" is appended.
                 ' Example: a name with Syohin_su1 3 prints as "name × 3".
-                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name1"), 0) & IIf(BlankCheckValue(MDr("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su1"), 3).ToString), TypeS.Str)
+                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(MDr("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                 cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.7, 10, 4, 0.45)
                 cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.7 + 7.4, 8, 7, 0.2)
                 If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
@@ -687,7 +687,7 @@ Public Class Cpt_A5_laser
             '商品名２
             v = ""
             If MDr("print_flg2").ToString = "1" Then
-                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name2"), 0) & IIf(BlankCheckValue(MDr("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su2"), 3).ToString), TypeS.Str)
+                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(MDr("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                 cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 6.1, 10, 4, 0.45)
                 cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 5.9 + 7.4, 8, 7, 0.2)
                 If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
@@ -698,7 +698,7 @@ Public Class Cpt_A5_laser
 
             v = ""
             If MDr("print_flg3").ToString = "1" Then
-                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name3"), 0) & IIf(BlankCheckValue(MDr("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su3"), 3).ToString), TypeS.Str)
+                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(MDr("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                 cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 6.5, 10, 4, 0.45)
                 cls_d.stringLT(v, w_hosei + 1.9, h_hosei + 6.1 + 7.4, 8, 7, 0.2)
                 If BlankCheckValue(MDr("haso_print_kbn"), TypeS.Str).ToString = "1" Or kakunin = "on" Then
@@ -1077,7 +1077,7 @@ Public Class Cpt_A5_laser
             v = ""
             If MDr("print_flg1").ToString = "1" Then
 
-                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name1"), 0) & IIf(BlankCheckValue(MDr("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su1"), 3).ToString), TypeS.Str)
+                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(MDr("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                 cls_d.stringLT(v, w_hosei + 11.9, h_hosei + 5.5, 8, 5.6, 0.3)
 
             End If
@@ -1085,14 +1085,14 @@ Public Class Cpt_A5_laser
             v = ""
             If MDr("print_flg2").ToString = "1" Then
 
-                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name2"), 0) & IIf(BlankCheckValue(MDr("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su2"), 3).ToString), TypeS.Str)
+                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(MDr("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                 cls_d.stringLT(v, w_hosei + 11.9, h_hosei + 5.8, 8, 5.6, 0.3)
 
             End If
             '商品名３
             v = ""
             If MDr("print_flg3").ToString = "1" Then
-                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name3"), 0) & IIf(BlankCheckValue(MDr("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su3"), 3).ToString), TypeS.Str)
+                v = BlankCheckValue(BlankCheckValue(MDr("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(MDr("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(MDr("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                 cls_d.stringLT(v, w_hosei + 11.9, h_hosei + 6.1, 8, 5.6, 0.3)
 
             End If

@@ -550,7 +550,7 @@ Public Class Cpt_A5_laser_collect_a4
                 ' suffix. Goods named from the KronekoB2 name columns carry quantity 0, so only
                 ' the name prints.
                 If dr("print_flg1").ToString = "1" Then
-                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name1")) & IIf(BlankCheckValue(dr("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), 3).ToString), TypeS.Str)
+                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name1")) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                     mDP.stringLT(msg1, (x) + 1.9, (y) + 5.7, 1 * 10, 4, 0.45)
                     mDP.stringLT(msg1, (x) + 1.9, (y) + 5.7 + 7.4, 1 * 8, 7, 0.2)
                     mDP.stringLT(msg1, (x) + 1.9 + 10, (y) + 5.55 + 7.4, 1 * 8, 6, 0.2)
@@ -559,7 +559,7 @@ Public Class Cpt_A5_laser_collect_a4
                 '商品２
                 msg1 = ""
                 If dr("print_flg2").ToString = "1" Then
-                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name2")) & IIf(BlankCheckValue(dr("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), 3).ToString), TypeS.Str)
+                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name2")) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                     mDP.stringLT(msg1, (x) + 1.9, (y) + 6.1, 1 * 10, 4, 0.45)
                     mDP.stringLT(msg1, (x) + 1.9, (y) + 5.9 + 7.4, 1 * 8, 7, 0.2)
                     mDP.stringLT(msg1, (x) + 1.9 + 10, (y) + 5.75 + 7.4, 1 * 8, 6, 0.2)
@@ -568,7 +568,7 @@ Public Class Cpt_A5_laser_collect_a4
                 '商品３
                 msg1 = ""
                 If dr("print_flg3").ToString = "1" Then
-                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name3")) & IIf(BlankCheckValue(dr("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), 3).ToString), TypeS.Str)
+                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name3")) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                     mDP.stringLT(msg1, (x) + 1.9, (y) + 6.5, 1 * 10, 4, 0.45)
                     mDP.stringLT(msg1, (x) + 1.9, (y) + 6.1 + 7.4, 1 * 8, 7, 0.2)
                     mDP.stringLT(msg1, (x) + 1.9 + 10, (y) + 5.95 + 7.4, 1 * 8, 6, 0.2)
@@ -869,20 +869,20 @@ Public Class Cpt_A5_laser_collect_a4
                 '商品１
                 msg1 = ""
                 If dr("print_flg1").ToString = "1" Then
-                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name1")) & IIf(BlankCheckValue(dr("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), 3).ToString), TypeS.Str)
+                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name1")) & IIf(BlankCheckValue(dr("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su1"), TypeS.Num).ToString), TypeS.Str)
                     mDP.stringLT(msg1, (x) + 11.9, (y) + 5.8, 0.8 * 10, 5.6, 0.25)
                 End If
 
                 '商品２
                 msg1 = ""
                 If dr("print_flg2").ToString = "1" Then
-                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name2")) & IIf(BlankCheckValue(dr("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), 3).ToString), TypeS.Str)
+                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name2")) & IIf(BlankCheckValue(dr("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su2"), TypeS.Num).ToString), TypeS.Str)
                     mDP.stringLT(msg1, (x) + 11.9, (y) + 6.04, 0.8 * 10, 5.6, 0.25)
                 End If
                 '商品３
                 msg1 = ""
                 If dr("print_flg3").ToString = "1" Then
-                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name3")) & IIf(BlankCheckValue(dr("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), 3).ToString), TypeS.Str)
+                    msg1 = BlankCheckValue(BlankCheckValue(dr("syohin_name3")) & IIf(BlankCheckValue(dr("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(dr("Syohin_su3"), TypeS.Num).ToString), TypeS.Str)
                     mDP.stringLT(msg1, (x) + 11.9, (y) + 6.29, 0.8 * 10, 5.6, 0.25)
                 End If
 

@@ -578,17 +578,17 @@ Public Class Cpt_laser_collect_hikae
                 ' Name plus " × quantity"; the quantity is left out when it is 0, as for KronekoB2
                 ' names.
                 If newRow("print_flg1").ToString() = "1" Then
-                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name1"), 0) & IIf(BlankCheckValue(newRow("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su1"), 3).ToString()), TypeS.Str)
+                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(newRow("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su1"), TypeS.Num).ToString()), TypeS.Str)
                     ld.stringLT(usehin, nposx + 1, nposy + 4.7, 7, 7, 0.25)
                 End If
                 usehin = ""
                 If newRow("print_flg2").ToString() = "1" Then
-                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name2"), 0) & IIf(BlankCheckValue(newRow("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su2"), 3).ToString()), TypeS.Str)
+                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(newRow("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su2"), TypeS.Num).ToString()), TypeS.Str)
                     ld.stringLT(usehin, nposx + 1, nposy + 4.9, 7, 7, 0.25)
                 End If
                 usehin = ""
                 If newRow("print_flg3").ToString() = "1" Then
-                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name3"), 0) & IIf(BlankCheckValue(newRow("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su3"), 3).ToString()), TypeS.Str)
+                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(newRow("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su3"), TypeS.Num).ToString()), TypeS.Str)
                     ld.stringLT(usehin, nposx + 1, nposy + 5.1, 7, 7, 0.25)
                 End If
                 usehin = ""
@@ -762,15 +762,15 @@ Public Class Cpt_laser_collect_hikae
                 ld.stringLT("現金", nposx + 6, nposy + 10.7, 6, 4.6, 1.5)
 
                 If newRow("print_flg1").ToString() = "1" Then
-                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name1"), 0) & IIf(BlankCheckValue(newRow("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su1"), 3).ToString()), TypeS.Str)
+                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(newRow("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su1"), TypeS.Num).ToString()), TypeS.Str)
                     ld.stringLT(usehin, nposx + 1, nposy + 12, 8, 3.6, 0.45)
                 End If
                 If newRow("print_flg2").ToString() = "1" Then
-                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name2"), 0) & IIf(BlankCheckValue(newRow("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su2"), 3).ToString()), TypeS.Str)
+                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(newRow("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su2"), TypeS.Num).ToString()), TypeS.Str)
                     ld.stringLT(usehin, nposx + 1, nposy + 12.4, 8, 3.6, 0.45)
                 End If
                 If newRow("print_flg3").ToString() = "1" Then
-                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name3"), 0) & IIf(BlankCheckValue(newRow("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su3"), 3).ToString()), TypeS.Str)
+                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(newRow("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su3"), TypeS.Num).ToString()), TypeS.Str)
                     ld.stringLT(usehin, nposx + 1, nposy + 12.8, 8, 3.6, 0.45)
                 End If
                 If newRow("tekiyo_print_kbn").ToString() = "1" Then
@@ -953,17 +953,17 @@ Public Class Cpt_laser_collect_hikae
 
                 usehin = ""
                 If newRow("print_flg1").ToString() = "1" Then
-                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name1"), 0) & IIf(BlankCheckValue(newRow("Syohin_su1"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su1"), 3).ToString()), TypeS.Str)
+                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name1"), TypeS.Str) & IIf(BlankCheckValue(newRow("Syohin_su1"), TypeS.Num) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su1"), TypeS.Num).ToString()), TypeS.Str)
                     ld.stringLT(usehin, nposx + 1, nposy + 20.3, 7, 7, 0.25)
                 End If
                 usehin = ""
                 If newRow("print_flg2").ToString() = "1" Then
-                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name2"), 0) & IIf(BlankCheckValue(newRow("Syohin_su2"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su2"), 3).ToString()), TypeS.Str)
+                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name2"), TypeS.Str) & IIf(BlankCheckValue(newRow("Syohin_su2"), TypeS.Num) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su2"), TypeS.Num).ToString()), TypeS.Str)
                     ld.stringLT(usehin, nposx + 1, nposy + 20.5, 7, 7, 0.25)
                 End If
                 usehin = ""
                 If newRow("print_flg3").ToString() = "1" Then
-                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name3"), 0) & IIf(BlankCheckValue(newRow("Syohin_su3"), 3) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su3"), 3).ToString()), TypeS.Str)
+                    usehin = BlankCheckValue(BlankCheckValue(newRow("syohin_name3"), TypeS.Str) & IIf(BlankCheckValue(newRow("Syohin_su3"), TypeS.Num) = 0, "", " × " & BlankCheckValue(newRow("Syohin_su3"), TypeS.Num).ToString()), TypeS.Str)
 
                     ld.stringLT(usehin, nposx + 1, nposy + 20.7, 7, 7, 0.25)
                 End If

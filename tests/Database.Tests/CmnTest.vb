@@ -15,7 +15,7 @@ Public Class CmnTest
             Assert.Equal("", BlankCheckValue(blank, TypeS.Str))
             Assert.Equal(0, BlankCheckValue(blank, TypeS.Num))
             Assert.Equal(0, BlankCheckValue(blank, TypeS.Num))
-            Assert.Equal(0, BlankCheckValue(blank, 3))
+            Assert.Equal(0, BlankCheckValue(blank, TypeS.Num))
         Next
         Assert.Equal("abc", BlankCheckValue("abc", TypeS.Num))
         Assert.Equal("12.5", BlankCheckValue(12.5D, TypeS.Str))
