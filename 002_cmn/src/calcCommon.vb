@@ -45,7 +45,7 @@ Public Module calcCommon
                 ins.ExecuteNonQuery()
                 current = 0
             End If
-            Dim last As Long = CLng(BlankCheckValue(current, TypeSKind.Num))
+            Dim last As Long = CLng(BlankCheckValue(current, TypeS.Num))
 
             Select Case mode
                 Case "1"

@@ -5,22 +5,15 @@ Imports System.Net.Sockets
 ' Shared helpers of every part: blank checks, the settings file takuhai.ini, timed messages, colours.
 Public Module cmnModule
 
-    ' The kinds of BlankCheckValue: a string kind gives "" for a blank value, a numeric kind 0.
-    ' The literals 0 (string), 2 and 3 (numeric) are accepted as well.
-    Public Enum TypeSKind
+    ' The kinds of BlankCheckValue: the string kind gives "" for a blank value, the numeric kind 0.
+    Public Enum TypeS
         Str = 0
         Num = 2
     End Enum
 
-    ' TypeS stands for the kinds: TypeS.Str, cmnModule.TypeS.Num, and TypeS alone is the string kind.
-    Public Const TypeS As TypeSKind = TypeSKind.Str
-    Public Const TypeI As TypeSKind = TypeSKind.Num
-    Public Const TypeM As TypeSKind = TypeSKind.Num
-    Public Const TypeN As TypeSKind = TypeSKind.Num
-
     ''' <summary>Nothing, DBNull or "" become "" (string kind) or 0 (numeric kind); any other value comes back as it is (as text in the string kind).</summary>
-    Public Function BlankCheckValue(ByVal value As Object, Optional ByVal kind As TypeSKind = TypeSKind.Str) As Object
-        Dim numeric As Boolean = (kind = TypeSKind.Num OrElse kind = 3)
+    Public Function BlankCheckValue(ByVal value As Object, Optional ByVal kind As TypeS = TypeS.Str) As Object
+        Dim numeric As Boolean = (kind = TypeS.Num)
         If value Is Nothing OrElse IsDBNull(value) OrElse (TypeOf value Is String AndAlso CStr(value) = "") Then
             If numeric Then Return 0
             Return ""

@@ -8,7 +8,7 @@ Public Module cmnModule
     End Enum
 
     Public Function BlankCheckValue(ByVal value As Object, Optional ByVal kind As TypeS = TypeS.Str) As Object
-        Return Global.cmn.cmnModule.BlankCheckValue(value, CType(kind, Global.cmn.cmnModule.TypeSKind))
+        Return Global.cmn.cmnModule.BlankCheckValue(value, CType(kind, Global.cmn.cmnModule.TypeS))
     End Function
 
     Public Sub GetIniFile(ByVal inipath As String, ByVal section As String, ByVal key As String, ByRef value As String)

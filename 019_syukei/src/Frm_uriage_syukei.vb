@@ -105,7 +105,7 @@ Public Class Frm_uriage_syukei
     Private Function SumOf(ByVal table As DataTable, ByVal column As String) As Decimal
         Dim total As Decimal = 0
         For Each row As DataRow In table.Rows
-            total += CDec(cmn.BlankCheckValue(row(column), cmn.TypeSKind.Num))
+            total += CDec(cmn.BlankCheckValue(row(column), cmn.TypeS.Num))
         Next
         Return total
     End Function
