@@ -11,10 +11,6 @@ Public Class CmnTest
         For Each blank In {Nothing, DBNull.Value, ""}
             Assert.Equal("", BlankCheckValue(blank))
             Assert.Equal("", BlankCheckValue(blank, TypeS.Str))
-            Assert.Equal("", BlankCheckValue(blank, TypeS.Str))
-            Assert.Equal("", BlankCheckValue(blank, TypeS.Str))
-            Assert.Equal(0, BlankCheckValue(blank, TypeS.Num))
-            Assert.Equal(0, BlankCheckValue(blank, TypeS.Num))
             Assert.Equal(0, BlankCheckValue(blank, TypeS.Num))
         Next
         Assert.Equal("abc", BlankCheckValue("abc", TypeS.Num))
