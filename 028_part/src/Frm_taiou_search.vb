@@ -485,7 +485,7 @@ Public Class Frm_taiou_search
         'グリッドの選択色をセット
         GetSelectionColor(gs_selectbackcolor, gs_selectforecolor)
 
-        fps_list.SelectionStyle = Model.SelectionStyles.SelectionColors
+        fps_list.SelectionStyle = SelectionStyles.SelectionColors
         fps_list.SelectionBackColor = gs_selectbackcolor
         fps_list.SelectionForeColor = gs_selectforecolor
 

@@ -390,9 +390,6 @@ namespace FarPoint.Win.Spread.Model
     public enum SelectionUnit { Cell, Row, Column }
     public enum SelectionPolicy { Single, Range, MultiRange }
 
-    // One caller names SelectionStyles under Model; a module member there does not clash with the type in FarPoint.Win.Spread.
-    [Microsoft.VisualBasic.CompilerServices.StandardModule]
-    public static class ModelNames { public enum SelectionStyles { None, SelectionColors, SelectionRenderer, Both, ColorStyle } }
     [Flags] public enum IncludeHeaders { None = 0, RowHeadersCustomOnly = 1, ColumnHeadersCustomOnly = 2, BothCustomOnly = 3, RowHeadersAll = 5, ColumnHeadersAll = 6, BothAll = 7 }
 
     public class CellRange
