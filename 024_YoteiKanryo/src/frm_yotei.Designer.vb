@@ -118,7 +118,7 @@ Partial Class frm_yotei
         '
         'dtp_hassou
         '
-        Me.dtp_hassou.AvailableType = CType((ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date), ExTextBoxs.ExTextBox.EnumAvailableType)
+        Me.dtp_hassou.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_hassou.Font = New System.Drawing.Font("ＭＳ ゴシック", 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_hassou.Format = "yyyy/MM/dd"
         Me.dtp_hassou.GetNonFormatText = "20091231"

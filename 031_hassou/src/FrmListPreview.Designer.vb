@@ -282,7 +282,7 @@ Partial Class FrmListPreview
         '
         'txt_dte
         '
-        Me.txt_dte.AvailableType = CType((ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date), ExTextBoxs.ExTextBox.EnumAvailableType)
+        Me.txt_dte.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_dte.Format = "yyyy/MM/dd"
         Me.txt_dte.GetNonFormatText = ""
         Me.txt_dte.ImeMode = System.Windows.Forms.ImeMode.Disable
@@ -320,7 +320,7 @@ Partial Class FrmListPreview
         '
         'txt_dts
         '
-        Me.txt_dts.AvailableType = CType((ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date), ExTextBoxs.ExTextBox.EnumAvailableType)
+        Me.txt_dts.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_dts.Format = "yyyy/MM/dd"
         Me.txt_dts.GetNonFormatText = ""
         Me.txt_dts.ImeMode = System.Windows.Forms.ImeMode.Disable

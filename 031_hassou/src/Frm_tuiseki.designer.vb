@@ -230,7 +230,7 @@ Partial Class Frm_tuiseki
         '
         'txt_kibo_dt
         '
-        Me.txt_kibo_dt.AvailableType = CType((ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date), ExTextBoxs.ExTextBox.EnumAvailableType)
+        Me.txt_kibo_dt.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_kibo_dt.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_kibo_dt.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_kibo_dt.Format = "yyyy/MM/dd"
@@ -293,7 +293,7 @@ Partial Class Frm_tuiseki
         '
         'txt_hasou_dt
         '
-        Me.txt_hasou_dt.AvailableType = CType((ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date), ExTextBoxs.ExTextBox.EnumAvailableType)
+        Me.txt_hasou_dt.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_hasou_dt.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_hasou_dt.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_hasou_dt.Format = "yyyy/MM/dd"
@@ -712,7 +712,7 @@ Partial Class Frm_tuiseki
         '
         'txt_nyukin_dt
         '
-        Me.txt_nyukin_dt.AvailableType = CType((ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date), ExTextBoxs.ExTextBox.EnumAvailableType)
+        Me.txt_nyukin_dt.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_nyukin_dt.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_nyukin_dt.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt_nyukin_dt.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
@@ -1049,7 +1049,7 @@ Partial Class Frm_tuiseki
         '
         'txt_den_toroku_dt
         '
-        Me.txt_den_toroku_dt.AvailableType = CType((ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date), ExTextBoxs.ExTextBox.EnumAvailableType)
+        Me.txt_den_toroku_dt.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_den_toroku_dt.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txt_den_toroku_dt.Format = "yyyy/MM/dd"
         Me.txt_den_toroku_dt.GetNonFormatText = ""

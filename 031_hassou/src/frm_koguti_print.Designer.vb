@@ -639,15 +639,7 @@ Partial Class frm_koguti_print
         '
         'dtp_hidukee
         '
-        Me.dtp_hidukee.AvailableType = CType((((((((((ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date), ExTextBoxs.ExTextBox.EnumAvailableType)
+        Me.dtp_hidukee.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_hidukee.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_hidukee.Format = "yyyy/MM/dd"
         Me.dtp_hidukee.GetNonFormatText = ""
@@ -685,15 +677,7 @@ Partial Class frm_koguti_print
         '
         'dtp_hidukes
         '
-        Me.dtp_hidukes.AvailableType = CType((((((((((ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date), ExTextBoxs.ExTextBox.EnumAvailableType)
+        Me.dtp_hidukes.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_hidukes.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_hidukes.Format = "yyyy/MM/dd"
         Me.dtp_hidukes.GetNonFormatText = ""
@@ -913,15 +897,7 @@ Partial Class frm_koguti_print
         '
         'dtp_e
         '
-        Me.dtp_e.AvailableType = CType((((((((((ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date), ExTextBoxs.ExTextBox.EnumAvailableType)
+        Me.dtp_e.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_e.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_e.Format = "yyyy/MM/dd"
         Me.dtp_e.GetNonFormatText = ""
@@ -937,15 +913,7 @@ Partial Class frm_koguti_print
         '
         'dtp_s
         '
-        Me.dtp_s.AvailableType = CType((((((((((ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date), ExTextBoxs.ExTextBox.EnumAvailableType)
+        Me.dtp_s.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.dtp_s.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dtp_s.Format = "yyyy/MM/dd"
         Me.dtp_s.GetNonFormatText = ""

@@ -116,9 +116,7 @@ Partial Class Frm_con_yubintoriatukai
         '
         'txt_kigen_dt
         '
-        Me.txt_kigen_dt.AvailableType = CType(((ExTextBoxs.ExTextBox.EnumAvailableType.Date _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date) _
-            Or ExTextBoxs.ExTextBox.EnumAvailableType.Date), ExTextBoxs.ExTextBox.EnumAvailableType)
+        Me.txt_kigen_dt.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_kigen_dt.Enabled = False
         Me.txt_kigen_dt.Format = "yyyy/MM/dd"
         Me.txt_kigen_dt.GetNonFormatText = ""

@@ -512,7 +512,7 @@ Partial Class Frm_modify_seikyu
         '
         'txt_seikyu_dt
         '
-        Me.txt_seikyu_dt.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date Or ExTextBoxs.ExTextBox.EnumAvailableType.Date
+        Me.txt_seikyu_dt.AvailableType = ExTextBoxs.ExTextBox.EnumAvailableType.Date
         Me.txt_seikyu_dt.Format = "yyyy/MM/dd"
         Me.txt_seikyu_dt.GetNonFormatText = ""
         Me.txt_seikyu_dt.ImeMode = System.Windows.Forms.ImeMode.Disable
