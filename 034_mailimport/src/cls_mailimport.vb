@@ -110,7 +110,7 @@ Public Class cls_mailimport
         '受信接続に必要な情報を設定します
         addr = System.Net.Dns.GetHostEntry(server).AddressList(0)
         Dim logon As New DRADETEC.Net.BasicPopLogon(userid, pass)
-        Dim pop As New DRADETEC.Net.PopClient(logon, addr, port)
+        Dim pop As New DRADETEC.Net.PopClient(logon, server, port)
         If port = "993" Or port = "995" Then
             pop.AuthenticationProtocol = DRADETEC.Net.AuthenticationProtocols.Ssl
             AddHandler pop.CertificateValidation, AddressOf pop_CertificateValidation
@@ -375,7 +375,7 @@ Public Class cls_mailimport
     End Sub
 
     Private Sub pop_CertificateValidation(sender As Object, e As DRADETEC.Net.CertificateValidationArgs)
-        e.Cancel = False
+        e.Cancel = True
     End Sub
 
     Private Function ReadDataInsert(uid As String) As Boolean

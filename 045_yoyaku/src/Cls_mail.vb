@@ -278,7 +278,7 @@ Public Class Cls_mail
 
         Try
 
-            'DnsオブジェクトでIPアドレスを指定する。 
+            '接続先はホスト名で渡し、サーバー証明書をその名前で検証する。
             'SmtpClientの初期化。
             'コンストラクタで指定できるが、パラメータの少ない方から解説する。
             '接続先SMTPサーバー(ホスト名)。
@@ -286,7 +286,7 @@ Public Class Cls_mail
             'SMTPポート番号。
             Dim port As Integer = is_smtpport
             Dim ipAddress As IPAddress = Dns.GetHostEntry(hostname).AddressList(0)
-            Dim client As New SmtpClient(ipAddress, port, uth)
+            Dim client As New SmtpClient(hostname, port, uth)
             AddHandler client.MessageSend, AddressOf errmess
 
             Select Case is_ssl
@@ -331,8 +331,8 @@ Public Class Cls_mail
     End Sub
 
     Private Sub smtp_CertificateValidation(ByVal sender As Object, ByVal e As CertificateValidationArgs)
-        '検証に成功でCancel = false.
-        e.Cancel = False
+        '検証に失敗した証明書は受け入れない。
+        e.Cancel = True
     End Sub
 
     Private disposedValue As Boolean = False        ' 検出する重複する呼び出し
