@@ -226,6 +226,10 @@ Public Class Frm_Mdi
         Dim ns_databases As DataSet
 
         Call GetIniFile("database", "Database", server)
+        Dim userid As String = ""
+        Dim dbpass As String = ""
+        Call GetIniFile("database", "userid", userid)
+        Call GetIniFile("database", "dbpass", dbpass)
 
         'データベース名がマスターの場合
         If server.ToLower <> "master" Then
@@ -235,7 +239,7 @@ Public Class Frm_Mdi
         cnString2 = "Data Source=.\SYNEMEX;" + _
             "Provider=SQLOLEDB;" + _
             "Initial Catalog=master;" + _
-            "User ID=sa;Password=SA_PASSWORD_PLACEHOLDER;"
+            "User ID=" & userid & ";Password=" & dbpass & ";"
 
         Try
             com = New System.Data.OleDb.OleDbConnection(cnString2)
