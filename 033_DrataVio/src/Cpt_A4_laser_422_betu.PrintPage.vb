@@ -112,12 +112,18 @@ Partial Public Class Cpt_A4_laser_422_betu
                 Dim custno As String = "             "
                 Dim custno_st As String
                 Dim tax_st As String = ""
+                Dim daibiki_st As String = ""
 
                 Try
                     ' Formatted once and reused for every tax field and all QR codes: 1234 becomes
                     ' "1,234". If tax is DBNull or not a number, the cast throws, the Catch keeps
                     ' "", and every tax field prints blank.
                     tax_st = CType(dr("tax"), Long).ToString("#,##0")
+                Catch ex As Exception
+                End Try
+                Try
+                    ' The amount for all QR codes, left empty like the printed amount when it is DBNull.
+                    daibiki_st = CType(dr("daibiki_amount"), Long).ToString
                 Catch ex As Exception
                 End Try
 
@@ -490,15 +496,13 @@ Partial Public Class Cpt_A4_laser_422_betu
                     Case "1"
                         ' Only two of the boolean arguments depend on cool_kbn. "1" sets the
                         ' second, "2" sets the first, and any other value sets neither; the third
-                        ' is always True. daibiki_amount must convert to Long here, because this
-                        ' call is not inside a Try like the printed amount. The three QR codes on
-                        ' the sheet are built from the same arguments, so they carry the same
-                        ' value.
-                        bar_qr.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, False, True, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
+                        ' is always True. The three QR codes on the sheet are built from the same
+                        ' arguments, so they carry the same value.
+                        bar_qr.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, False, True, True, daibiki_st, tax_st)
                     Case "2"
-                        bar_qr.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, True, False, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
+                        bar_qr.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, True, False, True, daibiki_st, tax_st)
                     Case Else
-                        bar_qr.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, False, False, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
+                        bar_qr.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, False, False, True, daibiki_st, tax_st)
                 End Select
 
                 Dim metafile As Image
@@ -823,11 +827,11 @@ Partial Public Class Cpt_A4_laser_422_betu
                 cool_kbn = CType(dr("cool_kbn").ToString, String)
                 Select Case cool_kbn
                     Case "1"
-                        bar2.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, False, True, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
+                        bar2.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, False, True, True, daibiki_st, tax_st)
                     Case "2"
-                        bar2.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, True, False, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
+                        bar2.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, True, False, True, daibiki_st, tax_st)
                     Case Else
-                        bar2.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, False, False, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
+                        bar2.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, False, False, True, daibiki_st, tax_st)
                 End Select
 
                 Dim metafile2 As Image
@@ -1935,11 +1939,11 @@ Partial Public Class Cpt_A4_laser_422_betu
                 cool_kbn = CType(dr("cool_kbn").ToString, String)
                 Select Case cool_kbn
                     Case "1"
-                        bar3.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, False, True, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
+                        bar3.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, False, True, True, daibiki_st, tax_st)
                     Case "2"
-                        bar3.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, True, False, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
+                        bar3.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, True, False, True, daibiki_st, tax_st)
                     Case Else
-                        bar3.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, False, False, True, CType(dr("daibiki_amount"), Long).ToString, tax_st)
+                        bar3.Value = cls_ypri.CreateQrString(dr("toiawase").ToString, BlankCheckValue(dr("todoke_zip"), TypeS.Str), dispbmn_st1, custno_st, False, False, True, daibiki_st, tax_st)
                 End Select
                 Dim metafile3 As Image
                 metafile3 = bar3.CreateMetafile

@@ -90,6 +90,25 @@ Public Class LabelPrintTest
     End Sub
 
     <Fact>
+    Public Sub AJapanPostCashOnDeliverySlipWithNoAmountStillPrints()
+        ' A rounding code other than the three the company form offers leaves the slip's amount empty.
+        QueueOrder(9114, "159", "456789012345", "BETU SABURO")
+        Db.Exec("UPDATE m_company SET hasusyori_kbn = '9' WHERE company_cd = '001'")
+        Dim messages = Dialogs.CollectMessages()
+        Dim started = Date.Now.AddSeconds(-1)
+        Try
+            Using start As New DrataVio.StartModule
+                start.start("159", Global001())
+            End Using
+        Finally
+            Db.Exec("UPDATE m_company SET hasusyori_kbn = '0' WHERE company_cd = '001'")
+        End Try
+
+        Assert.Empty(messages)
+        Assert.NotNull(Printed.PdfWith(started, "4567-8901-2345"))
+    End Sub
+
+    <Fact>
     Public Sub AnA5PreviewDrawnAgainKeepsEveryLabel()
         ' The trial slips (test mode): three sample rows, one A5 label a page.
         Dim globals = GetType(DrataVio.StartModule).Assembly.GetType("DrataVio.Mod_variable")
