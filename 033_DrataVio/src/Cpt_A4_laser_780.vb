@@ -422,7 +422,7 @@ Public Class Cpt_A4_laser_780
                     ' telephone replace the requester block.
                     Case "2"
                         ls_moji = BlankCheckValue(DR.Item("company_add1"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(DR.Item("company_add2"), TypeS.Str).ToString
-                        ls_moji &= BlankCheckValue(DR.Item("company_name"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(DR.Item("daihyo_name"), TypeS.Str).ToString & " "
+                        ls_moji &= vbCrLf & BlankCheckValue(DR.Item("company_name"), TypeS.Str).ToString & vbCrLf & BlankCheckValue(DR.Item("daihyo_name"), TypeS.Str).ToString & " "
                         ls_moji &= vbCrLf & "TEL：" & BlankCheckValue(DR.Item("company_tel"), TypeS.Str).ToString
 
                 End Select

@@ -109,6 +109,32 @@ Public Class LabelPrintTest
     End Sub
 
     <Fact>
+    Public Sub ARequesterShippingToThemselvesGetsTheCompanyNameOnItsOwnLine()
+        ' Requester and recipient are one customer, and the requester block prints the company's details (kind 2).
+        QueueOrder(9115, "146", "567890123456", "JIBUN SHIRO")
+        Db.Exec("UPDATE Buy_detail SET Customer_id = 1 WHERE company_cd = '001' AND Denno = 9115")
+        Db.Exec("UPDATE KronekoB2 SET irai_print_kbn = '2'")
+        Db.Exec("UPDATE m_company SET company_add2 = 'HONCHO 3', company_name = 'ACME SHOTEN' WHERE company_cd = '001'")
+        Dim globals = GetType(DrataVio.StartModule).Assembly.GetType("DrataVio.Mod_variable")
+        globals.GetField("ClsGloval").SetValue(Nothing, Global001())
+        globals.GetField("gs_dentype").SetValue(Nothing, "146")
+        Dim started = Date.Now.AddSeconds(-1)
+        Dim slip As New DrataVio.Cpt_A4_laser_780
+        Try
+            slip.ue_query(0, 0, False)
+        Finally
+            Db.Exec("UPDATE m_company SET company_add2 = NULL, company_name = N'' WHERE company_cd = '001'")
+        End Try
+        slip.pd.PrinterSettings.PrinterName = "PDF"
+        slip.pd.Print()
+
+        Dim text = Printed.Text(Printed.PdfWith(started, "JIBUN SHIRO"))
+        ' All four parts of the slip print the address and the name on lines of their own.
+        Assert.Contains("ACME SHOTEN", text)
+        Assert.DoesNotContain("HONCHO 3ACME SHOTEN", text)
+    End Sub
+
+    <Fact>
     Public Sub AnA5PreviewDrawnAgainKeepsEveryLabel()
         ' The trial slips (test mode): three sample rows, one A5 label a page.
         Dim globals = GetType(DrataVio.StartModule).Assembly.GetType("DrataVio.Mod_variable")
