@@ -375,19 +375,22 @@ Public Class Frm_entry_seikyudt
                     ' Milliseconds are kept so the equality on seikyu_reg_dt can match the full
                     ' value read into column 12, not just the second.
                     str(4) = "@seikyu_reg_dt" : prm(4) = ld_seikyuregdt.ToString("yyyy/MM/dd HH:mm:ss.fff")
-                    If ParmExecute(ls_sql, str, prm, True) = False Then
+                    If ParmExecuteTranSaction(ls_sql, str, prm, cnn, cm, True) = False Then
                         cm.Rollback()
                         If cnn.State = ConnectionState.Open Then cnn.Close()
                         Exit Sub
                     End If
                 End If
 
-                ' Column 13 is reset to 0 for every row the loop passes, flagged or not.
-                fps_list.Cells(ln_i, 13).Value = 0
                 ln_i = ln_i + 1
             Loop
 
             cm.Commit()
+            ' Column 13 is reset to 0 for every row only after the commit, so a refused save keeps
+            ' the rows flagged for the corrected one.
+            For ln_i = 0 To fps_list.RowCount - 1
+                fps_list.Cells(ln_i, 13).Value = 0
+            Next
         Catch ex As Exception
             ' mod_flg stays set on failure, so closing will still ask to save.
             cm.Rollback()
