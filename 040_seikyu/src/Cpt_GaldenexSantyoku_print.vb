@@ -74,7 +74,7 @@ Public Class Cpt_GaldenexSantyoku_print
     Private SeikyuFirst As Boolean = True
     ''' <summary>
     ''' Call this before printing. It stores the margins, the TEL switch and the data, resets
-    ''' paging, builds per-bill totals and appends one discount row when any row has a discount.
+    ''' paging, builds per-bill totals and adds a discount row after each bill that has a discount.
     ''' </summary>
     Public Sub ue_query(ByVal leftm As Decimal, _
                         ByVal topm As Decimal, ByVal telvisible As Boolean, _
@@ -95,7 +95,7 @@ Public Class Cpt_GaldenexSantyoku_print
         HashSeikyu.Clear()
 
         Dim flg As Boolean = False
-        Dim nebikiAmount As Long = 0
+        Dim nebikiRows As New Dictionary(Of String, DataRow)
         For Each dr As DataRow In ds.Seikyusyo
             If HashSeikyu.ContainsKey(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Num).ToString) Then
                 Dim d() As Long = HashSeikyu.Item(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Num).ToString)
@@ -103,35 +103,35 @@ Public Class Cpt_GaldenexSantyoku_print
                 HashSeikyu.Item(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Num).ToString) = d
             Else
                 ' Slot 0 sums amount per seikyu_no, slot 1 stays 0. This runs before the discount
-                ' row is appended, so the discount is not part of the sum.
+                ' rows are added, so no discount is part of the sum.
                 Dim d() As Long = {BlankCheckValue(dr.Item("amount"), TypeS.Num), 0}
                 HashSeikyu.Add(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Num).ToString, d)
             End If
 
-            ' Only one discount row is added, after the last row, with the last nonzero
-            ' nebiki_amount found in the table.
+            ' Each bill with a nonzero nebiki_amount gets one discount row after its last row,
+            ' with that bill's nebiki_amount.
             If BlankCheckValue(dr.Item("nebiki_amount"), TypeS.Num) <> 0 Then
                 flg = True
-                nebikiAmount = BlankCheckValue(dr.Item("nebiki_amount"), TypeS.Num)
+                nebikiRows(BlankCheckValue(dr.Item("seikyu_no"), TypeS.Num).ToString) = dr
             End If
 
         Next
 
         If flg Then
-            If ds.Seikyusyo.Rows.Count > 0 Then
+            For Each last As DataRow In nebikiRows.Values
                 Dim drN As DataRow = ds.Seikyusyo.NewRow
                 For Each col As DataColumn In ds.Seikyusyo.Columns
-                    drN(col.ColumnName) = ds.Seikyusyo.Rows(ds.Seikyusyo.Rows.Count - 1)(col.ColumnName)
+                    drN(col.ColumnName) = last(col.ColumnName)
                 Next
                 drN("syohin_name") = "値引き"
-                drN("amount") = nebikiAmount
+                drN("amount") = BlankCheckValue(last.Item("nebiki_amount"), TypeS.Num)
                 drN("suryo") = DBNull.Value
                 drN("tanka") = DBNull.Value
                 drN("hasou_dt") = DBNull.Value
                 drN("todoke_name") = ""
                 drN("syohin_cd") = ""
-                ds.Seikyusyo.Rows.Add(drN)
-            End If
+                ds.Seikyusyo.Rows.InsertAt(drN, ds.Seikyusyo.Rows.IndexOf(last) + 1)
+            Next
         End If
     End Sub
 
