@@ -730,7 +730,7 @@ internal class ArchiveReader
 
 	internal long Capacity()
 		{
-		return pages.Length;
+		return capacity;
 		}
 
 	internal long StoredOffset
