@@ -534,7 +534,7 @@ internal class DictionaryIndex
       sortEntries[entries++].Index = position++;
     }
 
-    Array.Sort(sortEntries, new NumberSplitter());
+    Array.Sort(sortEntries, 0, entries, new NumberSplitter());
 
     string strLastPrefix = "";
 
