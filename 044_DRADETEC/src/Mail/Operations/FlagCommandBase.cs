@@ -57,11 +57,17 @@ namespace Mail.Operations
             {
                 return;
             }
-            StoreResponse.Entry[] entries = StoreResponse.Process(sendMessage);
+            string response = this.SendReceive(sendMessage);
+            this.Failed = this.Failed || (response == null);
+            if (this.Failed)
+            {
+                return;
+            }
+            StoreResponse.Entry[] entries = StoreResponse.Process(response);
             // ResultFlags follows the order of the mails array, and RunCommand relies on this when
             // it pairs results with mails by index.
             this.ResultFlags = System.Array.ConvertAll<DRADETEC.Net.MailData_Imap, string[]>(this.mails, ml => FindFlags(entries, ml));
-            StoreResponse.Process(sendMessage, this.mailbox);
+            StoreResponse.Process(response, this.mailbox);
         }
 
         /// <summary>
