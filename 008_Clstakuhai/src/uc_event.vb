@@ -486,8 +486,8 @@ Public Class uc_event
                 fp_list.EditMode = False
                 Dim li_row As Integer = fps_list.ActiveRowIndex
                 Dim li_col As Integer = fps_list.ActiveColumnIndex
-                ' On the last row in column 0 the cursor stays where it is.
-                If li_row = fps_list.RowCount - 1 And li_col = 0 Then
+                ' On the last row in column 0 or 1 the cursor stays where it is.
+                If li_row = fps_list.RowCount - 1 And (li_col = 0 Or li_col = 1) Then
                 Else
                     ' Enter in the public column moves down a row. In every other column it moves
                     ' right.
