@@ -506,10 +506,10 @@ Public Class frm_taiou_detail
                     End If
 
                 Case "Panel"
-                    CheckEdit(c)
+                    If CheckEdit(c) = False Then Return False
 
                 Case "GroupBox"
-                    CheckEdit(c)
+                    If CheckEdit(c) = False Then Return False
 
                 Case "MaskedTextBox"
                     If ht(c.name.ToString) <> c.text Then
