@@ -50,9 +50,10 @@ Public Class frm_taiou_detail
                                     MessageBoxIcon.None,
                                     MessageBoxDefaultButton.Button2)
             If dRes = DialogResult.Yes Then
-                ' e.Cancel is never set, so the form closes even when the save fails validation or
-                ' the database call.
+                ' A failed save (validation or the database call) leaves the snapshot as it was, so
+                ' the form then stays open with the edits.
                 ue_update()
+                e.Cancel = CheckEdit(Panel2) = False Or CheckEdit(TableLayoutPanel3) = False
             End If
         End If
     End Sub

@@ -91,6 +91,22 @@ Public Class CtiClientTest
     End Sub
 
     <Fact>
+    Public Sub AnEditWhoseSaveFailsOnClosingKeepsTheRecordOpen()
+        Dim messages = Dialogs.CollectMessages(answerYes:=True)
+
+        Using detail As New frm_taiou_detail(Gloval())
+            detail.is_custid = "9912304"
+            detail.Show()
+            Find(Of Control)(detail, "txt_dt").Text = ""
+            Find(Of Control)(detail, "rtxt_taiou").Text = "折り返し連絡"
+            detail.Close()
+            Assert.Contains("対応日を入力して下さい。", messages)
+            Assert.False(detail.IsDisposed)
+            Assert.Equal("折り返し連絡", Find(Of Control)(detail, "rtxt_taiou").Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ANewCallersCityWithOneTownFillsTheTownAndItsPostalCode()
         GallaNo.DBEZip.ZipDB.DicFolder = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Tel辞書", "市外市内局番・郵便番号辞書")
         Dim messages = Dialogs.CollectMessages()
