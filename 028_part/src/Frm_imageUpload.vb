@@ -419,14 +419,16 @@ Public Class Frm_imageUpload
         Dim rng As Model.CellRange() = fps_list.GetSelections
 
         Dim rng_len As Integer = rng.Length - 1
-        ' Ranges are handled from last to first, and only each range's top row is deleted. The
+        ' Ranges are handled from last to first, and every row of each range is deleted. The
         ' loop stops at the first failure, so earlier deletions stay and the list is not
         ' refreshed.
         For rng_cnt As Integer = rng_len To 0 Step -1
-            '明細削除
-            If Not ue_detail_delete(rng(rng_cnt).Row) Then
-                Exit Sub
-            End If
+            For row As Integer = rng(rng_cnt).Row To rng(rng_cnt).Row + rng(rng_cnt).RowCount - 1
+                '明細削除
+                If Not ue_detail_delete(row) Then
+                    Exit Sub
+                End If
+            Next
         Next
 
         '行選択解除

@@ -153,4 +153,23 @@ Public Class CtiClientTest
         Assert.Equal("attached contents", IO.File.ReadAllText(copy))
     End Sub
 
+    <Fact>
+    Public Sub ADragSelectedRangeIsDeletedRowByRow()
+        For Each name In {"一.txt", "二.txt", "三.txt"}
+            Db.Exec("INSERT INTO cust_document (Customer_id, seq_no, Company_cd, File_Names, Documentbinary) VALUES (9912305, 1, '001', @p0, 0x41)", name)
+        Next
+        Dim messages = Dialogs.CollectMessages(answerYes:=True)
+
+        Using form As New Frm_imageUpload
+            form.SetValue(Gloval())
+            form.is_cust = "9912305"
+            form.is_seq = "1"
+            form.Show()
+            Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list").ActiveSheet.AddSelection(0, -1, 2, -1)
+            Find(Of Button)(form, "cb_rowdel").PerformClick()
+        End Using
+        Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM cust_document WHERE Customer_id = 9912305 AND company_cd = '001'")))
+        Assert.Equal("三.txt", Db.Scalar("SELECT File_Names FROM cust_document WHERE Customer_id = 9912305 AND company_cd = '001'"))
+    End Sub
+
 End Class
