@@ -258,15 +258,17 @@ Public Class Frm_imageUpload
         Dim rng As Model.CellRange() = fps_list.GetSelections
         Dim rng_len As Integer = rng.Length - 1
         For rng_cnt As Integer = rng_len To 0 Step -1
-            Try
-                ' Column 0 holds DocumentID as text, which is converted to Integer for the
-                ' parameter. Only the top row of each selected range is opened.
-                Call ReturnFile(fps_list.Cells(rng(rng_cnt).Row, 0).Value)
-            Catch ex As Exception
-                MessageBox.Show(ex.ToString)
-            Finally
-                SetWindowState()
-            End Try
+            For row As Integer = rng(rng_cnt).Row To rng(rng_cnt).Row + rng(rng_cnt).RowCount - 1
+                Try
+                    ' Column 0 holds DocumentID as text, which is converted to Integer for the
+                    ' parameter. Every row of each selected range is opened.
+                    Call ReturnFile(fps_list.Cells(row, 0).Value)
+                Catch ex As Exception
+                    MessageBox.Show(ex.ToString)
+                Finally
+                    SetWindowState()
+                End Try
+            Next
 
         Next
 

@@ -154,7 +154,7 @@ Public Class CtiClientTest
     End Sub
 
     <Fact>
-    Public Sub ADragSelectedRangeIsDeletedRowByRow()
+    Public Sub ADragSelectedRangeIsOpenedAndDeletedRowByRow()
         For Each name In {"一.txt", "二.txt", "三.txt"}
             Db.Exec("INSERT INTO cust_document (Customer_id, seq_no, Company_cd, File_Names, Documentbinary) VALUES (9912305, 1, '001', @p0, 0x41)", name)
         Next
@@ -166,6 +166,8 @@ Public Class CtiClientTest
             form.is_seq = "1"
             form.Show()
             Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list").ActiveSheet.AddSelection(0, -1, 2, -1)
+            Find(Of Button)(form, "pbRetrieve").PerformClick()
+            Assert.True(IO.File.Exists(IO.Path.Combine(My.Application.Info.DirectoryPath, "temp", "二.txt")))
             Find(Of Button)(form, "cb_rowdel").PerformClick()
         End Using
         Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM cust_document WHERE Customer_id = 9912305 AND company_cd = '001'")))
