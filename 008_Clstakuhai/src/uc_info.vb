@@ -583,8 +583,8 @@ Public Class uc_info
                 colcnt = fps_list.ActiveColumnIndex
 
                 ' Enter moves one column right. From column 1 it moves down one row and stays in
-                ' column 1. At column 0 of the last row it stays put.
-                If rowcnt = fps_list.RowCount - 1 And colcnt = 0 Then
+                ' column 1. At column 0 or 1 of the last row it stays put.
+                If rowcnt = fps_list.RowCount - 1 And (colcnt = 0 Or colcnt = 1) Then
                 ElseIf colcnt = 1 Then
                     rowcnt = rowcnt + 1
                     colcnt = 1

@@ -70,6 +70,26 @@ Partial Public Class WebOrderTest
     End Sub
 
     <Fact>
+    Public Sub EnterInTheLastRowsCheckBoxStaysOnThatRow()
+        Dim day = New Date(2040, 1, 1).AddDays(New Random().Next(5000))
+        Dim title = "最終行" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        NewDiary(day, "2", title)
+        Dialogs.CollectMessages()
+        Dim active = -1
+        OnMyPage("cb_info_kokai", Sub(page)
+                                      Find(Of DateTimePicker)(page, "dt_s").Value = day
+                                      Find(Of DateTimePicker)(page, "dt_e").Value = day
+                                      Find(Of TextBox)(page, "txt_search").Text = title
+                                      Find(Of Button)(page, "cb_search").PerformClick()
+                                      Dim grid = Find(Of FarPoint.Win.Spread.FpSpread)(page, "fp_list")
+                                      grid.ActiveSheet.SetActiveCell(0, 1)
+                                      GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Enter)})
+                                      active = grid.ActiveSheet.ActiveRowIndex
+                                  End Sub)
+        Assert.Equal(0, active)
+    End Sub
+
+    <Fact>
     Public Sub TheGrowthComparisonShowsTheDiaryOfTheDayAndOfAYearBefore()
         Dim day = New Date(2040, 1, 1).AddDays(New Random().Next(5000))
         Dim now = "今年" & Guid.NewGuid().ToString("N").Substring(0, 6)
