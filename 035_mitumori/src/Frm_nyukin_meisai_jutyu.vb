@@ -641,7 +641,6 @@ Public Class Frm_nyukin_meisai_jutyu
                     asParam(9) = "@koshin_dt"
                     asValue(9) = DateTime.Now.ToString("yyyy/MM/dd HH:mm:ss")
                     If ParmExecuteTranSaction(Sql, asParam, asValue, con, tx) = False Then
-                        tx.Rollback()
                         Return False
                     End If
                     ' The new number is written back to the row so that a later save in the same
@@ -674,7 +673,6 @@ Public Class Frm_nyukin_meisai_jutyu
                     asValue(8) = BlankCheckValue(mr_list.GetValue(cnt, "row_no"))
 
                     If ParmExecuteTranSaction(Sql, asParam, asValue, con, tx) = False Then
-                        tx.Rollback()
                         Return False
                     End If
                 End If
