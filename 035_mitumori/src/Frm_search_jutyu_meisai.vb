@@ -47,7 +47,7 @@ Public Class Frm_search_jutyu_meisai
             ListSyohin.Clear()
 
             For i As Long = 0 To fps_list.RowCount - 1
-                '品名, 数量, 単位, 単価, 金額, 行, 並び順
+                '品名, 数量, 単位, 単価, 金額, 作登フラグ, 商品コード
                 Dim Syohin() As String = {"", "", "", "", "", "", ""}
 
 
@@ -59,8 +59,8 @@ Public Class Frm_search_jutyu_meisai
                     Syohin(2) = BlankCheckValue(fps_list.Cells(i, 4).Value, TypeS.Str).ToString '単位
                     Syohin(3) = BlankCheckValue(fps_list.Cells(i, 5).Value, TypeS.Str).ToString '単価
                     Syohin(4) = BlankCheckValue(fps_list.Cells(i, 6).Value, TypeS.Str).ToString '金額
-                    Syohin(5) = BlankCheckValue(fps_list.Cells(i, 11).Value, TypeS.Str).ToString '行
-                    Syohin(6) = BlankCheckValue(fps_list.Cells(i, 12).Value, TypeS.Str).ToString '並び順
+                    Syohin(5) = BlankCheckValue(fps_list.Cells(i, 11).Value, TypeS.Str).ToString '作登フラグ
+                    Syohin(6) = BlankCheckValue(fps_list.Cells(i, 12).Value, TypeS.Str).ToString '商品コード
 
                     ListSyohin.Add(Syohin)
 
