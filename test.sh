@@ -26,9 +26,16 @@ mkdir -p "$RUN/home/Desktop" && ln -s "$HOME/PDF" "$RUN/home/PDF" && export HOME
 cd "$RUN"
 # One process per test assembly: Mono's WinForms does not survive a second AppDomain in one process.
 status=0 crashed=0
+# Unloading the tests' AppDomain aborts Mono's timer thread, which now and then dies of it mid-sort and takes the runner
+# with it before the results are written: a runner that crashed (not one that timed out) runs its assembly once more.
 for tests in ${ONLY:-*}.Tests.dll; do
-  timeout 900 xvfb-run -a mono "$RUNNER" "$tests" -noshadow -parallel none -xml "${tests%.dll}.xml" 2>&1 | grep -v "X locale modifiers"
-  [ "${PIPESTATUS[0]}" = 0 ] || status=1
+  for try in 1 2; do
+    timeout 900 xvfb-run -a mono "$RUNNER" "$tests" -noshadow -parallel none -xml "${tests%.dll}.xml" 2>&1 | grep -v "X locale modifiers"
+    rc=${PIPESTATUS[0]}
+    [ -f "${tests%.dll}.xml" ] || [ "$rc" = 124 ] || [ "$try" = 2 ] || { echo "$tests: the runner crashed, once more"; continue; }
+    break
+  done
+  [ "$rc" = 0 ] || status=1
   [ -f "${tests%.dll}.xml" ] || { echo "$tests: the runner ended without results"; crashed=$((crashed + 1)); }
 done
 count() { local n; n=$(cat *.Tests.xml 2>/dev/null | grep -o "<assembly [^>]*" | grep -o " $1=\"[0-9]*\"" | grep -o "[0-9]*" | paste -sd+ | bc); echo "${n:-0}"; }
