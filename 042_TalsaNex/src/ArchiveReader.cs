@@ -1391,6 +1391,10 @@ internal class ArchiveReader
 		while (true)
 			{
 			position++;
+			if (position >= text.Length)
+				{
+				return -1;
+				}
 			string character = text.Substring(position, 1);
 			if (Module.DecodeString("", 10).IndexOf(character) != -1)
 				{

@@ -36,4 +36,11 @@ Public Class InputAndDictionaryTest
         zip.Close()
     End Sub
 
+    <Fact>
+    Public Sub ANameWithNoNumberAfterItInTheArchiveKeyTextEndsTheSearch()
+        Dim reader As Type = GetType(ZipDB).Assembly.GetType("ArchiveReader")
+        Dim findNumber = reader.GetMethod("FindNumber", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Assert.Equal(-1, CInt(findNumber.Invoke(Activator.CreateInstance(reader, True), New Object() {"山田E", 0, "山田", 0UL})))
+    End Sub
+
 End Class
