@@ -1095,6 +1095,11 @@ internal class DictionaryIndex
         offset += read;
         read = archive.ReadField(1, out texts[count++].Reference, bytes, offset);
         Trace.Assert(read != -1);
+
+        if (count >= 1000)
+        {
+          return count;
+        }
       }
     }
 
