@@ -992,7 +992,7 @@ internal class DictionaryIndex
       dataRecord.Kind = dataReader.ReadByte();
       dataRecord.Offset = dataReader.ReadUInt32();
 
-      if (strpCode == dataRecord.Id.ToString(Module.DecodeString("", 12)) && dataRecord.Kind == 1)
+      if (strpCode == dataRecord.Id.ToString(Module.DecodeString("", 12)))
       {
         textGroupCount++;
       }
