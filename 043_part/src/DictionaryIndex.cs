@@ -2394,7 +2394,7 @@ internal class DictionaryIndex
 
       matches++;
 
-      if (first == 0)
+      if (matches == 1)
       {
         first = mid;
       }
