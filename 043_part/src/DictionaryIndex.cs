@@ -1855,6 +1855,11 @@ internal class DictionaryIndex
       }
     }
 
+    if (digitCount == 0)
+    {
+      return 0;
+    }
+
     ulong key = uint.Parse(strKey);
     count = 0;
     ulong low = 0;
@@ -2058,6 +2063,11 @@ internal class DictionaryIndex
         strKey = strKey.Insert(digitCount, strpText.Substring(i, 1));
         digitCount++;
       }
+    }
+
+    if (digitCount == 0)
+    {
+      return 0;
     }
 
     ulong key = uint.Parse(strKey);
