@@ -2281,6 +2281,11 @@ internal class DictionaryIndex
       }
     }
 
+    if (digitCount == 0)
+    {
+      return 0;
+    }
+
     int number = int.Parse(strDigits);
 
     if (!lookupTable.TryGetEntry(number, out strpFirst, out strpSecond))
@@ -2320,6 +2325,11 @@ internal class DictionaryIndex
         strDigits = strDigits.Insert(digitCount, strpText.Substring(i, 1));
         digitCount++;
       }
+    }
+
+    if (digitCount == 0)
+    {
+      return 0;
     }
 
     int number = int.Parse(strDigits);
