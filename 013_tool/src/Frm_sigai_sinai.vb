@@ -270,8 +270,11 @@ Public Class Frm_sigai_sinai
         Dim li_Cnt As Integer
         Dim ls_Ken As String
 
-        ' The city list is cleared even when no prefecture is selected, leaving it empty.
+        ' The city list and its town and building lists are cleared even when no prefecture is
+        ' selected, leaving them empty.
         _List2.Items.Clear()
+        _List3.Items.Clear()
+        _List4.Items.Clear()
 
         li_Cnt = _List1.SelectedIndex
         If li_Cnt < 0 Then

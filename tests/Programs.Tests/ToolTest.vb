@@ -52,6 +52,29 @@ Public Class ToolTest
     End Sub
 
     <Fact>
+    Public Sub AllCitiesWithNoPrefectureChosenLeavesNoTownOfTheOldCityToPick()
+        GallaNo.DBEZip.ZipDB.DicFolder = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Tel辞書", "市外市内局番・郵便番号辞書")
+        Dim messages = Dialogs.CollectMessages()
+
+        Using form As New tool.Frm_sigai_sinai With {.m_TelNo = "03-3211-1111"}
+            form.Show()
+            Find(Of ListBox)(form, "_List1").SelectedIndex = 0
+            Find(Of ListBox)(form, "_List2").SelectedIndex = 0
+            Dim towns = Find(Of ListBox)(form, "_List3")
+            Assert.True(towns.Items.Count > 0)
+            ' 県の全て lists every prefecture with none chosen; 市区の全て then empties the city list.
+            Find(Of Button)(form, "_cmd_All").PerformClick()
+            Find(Of Button)(form, "_cmd_All1").PerformClick()
+            For i = 0 To towns.Items.Count - 1
+                towns.SelectedIndex = i
+            Next
+            Assert.Equal(0, towns.Items.Count)
+            Assert.Equal("", Find(Of Label)(form, "lblzip").Text)
+        End Using
+        Assert.Empty(messages)
+    End Sub
+
+    <Fact>
     Public Sub DennoResetStoresTheNewNumberLessOne()
         Db.Exec("INSERT INTO m_company (company_cd, company_name) VALUES ('721', N'受付番号')")
         Dim messages = Dialogs.CollectMessages()
