@@ -25,7 +25,7 @@ Public Class Cpt_A5_inkjet_tyaku_a4
     ''' Number of the page being drawn. It goes up by one before the ToPage test and returns to 1
     ''' when a job ends.
     ''' </summary>
-    Public il_page As Integer
+    Public il_page As Integer = 1
     Public il_totalpage As Integer
     Public ag_status As Boolean = True
     ''' <summary>

@@ -22,7 +22,7 @@ Public Class Cpt_A5_laser_collect_a4_new
     ''' <summary>
     ''' Number of the page being drawn; reset to 1 when a job ends.
     ''' </summary>
-    Public il_page As Integer  '印刷ページポインタ 
+    Public il_page As Integer = 1  '印刷ページポインタ 
     ''' <summary>
     ''' Meaningful only after a job ends, when it takes the final page number. Each PrintPage call
     ''' sets it to 1 first.

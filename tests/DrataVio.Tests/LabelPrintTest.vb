@@ -153,4 +153,19 @@ Public Class LabelPrintTest
         Assert.Equal({3, 3}, pages)
     End Sub
 
+    <Fact>
+    Public Sub AnA4DeliverySlipCountsEveryPageOnItsFirstPreview()
+        ' The trial slips: three sample rows, two A5 slips a page, so two pages.
+        Dim globals = GetType(DrataVio.StartModule).Assembly.GetType("DrataVio.Mod_variable")
+        globals.GetField("ClsGloval").SetValue(Nothing, Global001())
+        globals.GetField("gs_dentype").SetValue(Nothing, "244")
+        Dim slip As New DrataVio.Cpt_A5_inkjet_tyaku_a4
+        slip.ue_query(0, 0, True)
+        Dim preview As New Printing.PreviewPrintController
+        slip.pd.PrintController = preview
+        slip.pd.Print()
+        Assert.Equal(2, preview.GetPreviewPageInfo().Length)
+        Assert.Equal(2, slip.il_totalpage)
+    End Sub
+
 End Class
