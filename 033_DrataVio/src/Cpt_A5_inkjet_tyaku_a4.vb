@@ -3,8 +3,8 @@ Imports cmn
 
 ''' <summary>
 ''' Component that prints parcel slips. ue_query loads the rows and the layout extras; pd then draws
-''' two A5 slips per A4 page through pd_PrintPage. A preview pass must run before printing a page
-''' range, because only the preview records where each page starts.
+''' two A5 slips per A4 page through pd_PrintPage. Only a preview pass records where each page
+''' starts; a page range that the preview has not reached starts at the row for two slips a page.
 ''' </summary>
 Public Class Cpt_A5_inkjet_tyaku_a4
     Inherits System.ComponentModel.Component
@@ -350,13 +350,19 @@ Public Class Cpt_A5_inkjet_tyaku_a4
         End If
 
         ' For a page range that starts after page 1, jump straight to the first row of FromPage.
-        ' This reads pageStartKey, which only the preview pass fills, so the preview must already
-        ' have reached that page. printStart limits the jump to the first page of the job; once
-        ' set to False, later pages carry on from key.
+        ' This reads pageStartKey, which only the preview pass fills. When the preview has not
+        ' reached that page, the row is worked out from two slips a page and page starts are no
+        ' longer recorded. printStart limits the jump to the first page of the job; once set to
+        ' False, later pages carry on from key.
         If e.PageSettings.PrinterSettings.PrintRange = Printing.PrintRange.SomePages And _
             e.PageSettings.PrinterSettings.FromPage > 1 And printStart Then
             Dim startp As Integer = e.PageSettings.PrinterSettings.FromPage
-            key = pageStartKey(startp - 1)
+            If startp - 1 < pageStartKey.Count Then
+                key = pageStartKey(startp - 1)
+            Else
+                key = (startp - 1) * 2
+                pagePreViewFlg = False
+            End If
             il_page = e.PageSettings.PrinterSettings.FromPage
         End If
 

@@ -332,11 +332,16 @@ Public Class Cpt_A5_laser_collect_a4_new
         Dim temp_key As Integer    '開始ページに合ったキーが入る
         ' On the first page of a job whose range starts after page 1, jump to the row recorded for
         ' that page during the first pass. pageStartKey(n - 1) holds the first row of page n, so
-        ' FromPage 3 reads pageStartKey(2) = 4. The list must already hold that many entries, so a
-        ' full first pass has to have run; otherwise the index is out of range.
+        ' FromPage 3 reads pageStartKey(2) = 4. Without an entry for that page, the row is worked
+        ' out from two slips a page and page starts are no longer recorded.
         If e.PageSettings.PrinterSettings.PrintRange = System.Drawing.Printing.PrintRange.SomePages And e.PageSettings.PrinterSettings.FromPage > 1 And printStart Then
             temp_key = e.PageSettings.PrinterSettings.FromPage
-            key = pageStartKey(temp_key - 1)
+            If temp_key - 1 < pageStartKey.Count Then
+                key = pageStartKey(temp_key - 1)
+            Else
+                key = (temp_key - 1) * 2
+                pagePreViewFlg = False
+            End If
             il_page = e.PageSettings.PrinterSettings.FromPage '印刷ページポインタ 
         End If
 

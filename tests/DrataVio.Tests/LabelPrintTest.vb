@@ -168,4 +168,42 @@ Public Class LabelPrintTest
         Assert.Equal(2, slip.il_totalpage)
     End Sub
 
+    <Fact>
+    Public Sub AnA4CollectSlipsFirstJobCanBeARangeFromPageTwo()
+        ' The trial slips: three sample rows, two a page. The first job after the query prints page 2 alone.
+        Dim globals = GetType(DrataVio.StartModule).Assembly.GetType("DrataVio.Mod_variable")
+        globals.GetField("ClsGloval").SetValue(Nothing, Global001())
+        globals.GetField("gs_dentype").SetValue(Nothing, "252")
+        Dim slip As New DrataVio.Cpt_A5_laser_collect_a4_new
+        slip.ue_query(0, 0, True)
+        slip.pd.PrinterSettings.PrintRange = Printing.PrintRange.SomePages
+        slip.pd.PrinterSettings.FromPage = 2
+        slip.pd.PrinterSettings.ToPage = 2
+        Dim preview As New Printing.PreviewPrintController
+        slip.pd.PrintController = preview
+        slip.pd.Print()
+        Assert.Equal(1, preview.GetPreviewPageInfo().Length)
+    End Sub
+
+    <Fact>
+    Public Sub AnA4CollectSlipQueriedAgainPrintsARangeOfItsNewRows()
+        ' One queued order (one page) is previewed; the same slip then takes the three sample rows (two pages) and prints page 2.
+        QueueOrder(9190, "252", "678901234567", "SAIDO GORO")
+        Dim globals = GetType(DrataVio.StartModule).Assembly.GetType("DrataVio.Mod_variable")
+        globals.GetField("ClsGloval").SetValue(Nothing, Global001())
+        globals.GetField("gs_dentype").SetValue(Nothing, "252")
+        Dim slip As New DrataVio.Cpt_A5_laser_collect_a4_new
+        slip.ue_query(0, 0, False)
+        slip.pd.PrintController = New Printing.PreviewPrintController
+        slip.pd.Print()
+        slip.ue_query(0, 0, True)
+        slip.pd.PrinterSettings.PrintRange = Printing.PrintRange.SomePages
+        slip.pd.PrinterSettings.FromPage = 2
+        slip.pd.PrinterSettings.ToPage = 2
+        Dim preview As New Printing.PreviewPrintController
+        slip.pd.PrintController = preview
+        slip.pd.Print()
+        Assert.Equal(1, preview.GetPreviewPageInfo().Length)
+    End Sub
+
 End Class
