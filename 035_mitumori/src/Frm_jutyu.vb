@@ -1836,10 +1836,10 @@ Public Class Frm_jutyu
                     End If
 
                 Case "Panel"
-                    Call CheckEdit(co)
+                    If CheckEdit(co) = False Then Return False
 
                 Case "GroupBox"
-                    Call CheckEdit(co)
+                    If CheckEdit(co) = False Then Return False
 
                 Case "MaskedTextBox"
                     If ht(co.name.ToString) <> co.text Then
