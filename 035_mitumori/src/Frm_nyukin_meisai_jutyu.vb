@@ -124,10 +124,10 @@ Public Class Frm_nyukin_meisai_jutyu
                         End If
 
                     Case "Panel"
-                        CheckEdit(c)
+                        If CheckEdit(c) = False Then Return False
 
                     Case "GroupBox"
-                        CheckEdit(c)
+                        If CheckEdit(c) = False Then Return False
 
                     Case "MaskedTextBox"
                         If ht(c.name.ToString) <> c.text Then
