@@ -1782,7 +1782,7 @@ Public Class Frm_mitumori : Implements If_plugin
                         End If
                     End If
                 Case "Panel", "GroupBox"    'パネル,グループボックス上にパネルやグループがある場合は再帰処理
-                    CheckEdit(sc)
+                    If CheckEdit(sc) = False Then Return False
                 Case "MaskedTextBox"      'MaskedTextBoxに入力されている値をフォーマットをはずして取得
                     If ht(sc.name.ToString) <> sc.text Then
                         Return False
