@@ -48,6 +48,9 @@ Public Class Frm_nyukin_meisai_jutyu
     '画面項目状態管理用
     Dim ht As New Hashtable
 
+    ' Grid rows given a new row_no by the save under way.
+    Dim new_rows As New List(Of Integer)
+
     '請求№
     Dim seikyu_no_ As Long
     ''' <summary>
@@ -513,11 +516,18 @@ Public Class Frm_nyukin_meisai_jutyu
             End If
 
             tx.Commit()
+            new_rows.Clear()
         Catch ex As Exception
             tx.Rollback()
             MessageBox.Show(ex.Message)
             Return False
         Finally
+            ' A save that rolled back takes back the row numbers it gave, so the next save inserts
+            ' those rows instead of updating rows that are not stored.
+            For Each row As Integer In new_rows
+                mr_list.SetValue(row, "row_no", Nothing)
+            Next
+            new_rows.Clear()
             If con.State = ConnectionState.Open Then
                 con.Close()
             End If
@@ -646,6 +656,7 @@ Public Class Frm_nyukin_meisai_jutyu
                     ' The new number is written back to the row so that a later save in the same
                     ' session updates this row instead of inserting it again.
                     mr_list.SetValue(cnt, "row_no", max_row.ToString)
+                    new_rows.Add(cnt)
                     max_row += 1
 
                 Else
