@@ -429,10 +429,10 @@ Public Class Cpt_A5_inkjet_tyaku_a4
                 ' other value uses the plain frame.
                 Select Case r("cool_kbn").ToString()
                     Case "1"
-                        '冷凍品
+                        '冷蔵品
                         e.Graphics.DrawImage(My.Resources.FrameChakuReizoInkJetPrint_v2, Convert.ToSingle(wstartx * 10 + leftmargin), Convert.ToSingle(wstarty * 10 + topmargin - 4), 210, 148)
                     Case "2"
-                        '冷蔵品
+                        '冷凍品
                         e.Graphics.DrawImage(My.Resources.FrameChakuReitoInkJetPrint_v2, Convert.ToSingle(wstartx * 10 + leftmargin), Convert.ToSingle(wstarty * 10 + topmargin - 4), 210, 148)
                     Case Else
                         e.Graphics.DrawImage(My.Resources.FrameChakuInkJetPrint_v2, Convert.ToSingle(wstartx * 10 + leftmargin), Convert.ToSingle(wstarty * 10 + topmargin - 4), 210, 148)
