@@ -177,8 +177,9 @@ Public Class Cpt_GaldenexSantyoku_print
 
         ' Digits go in reversed, starting at slot 1, so slot 1 is always the ones digit. For
         ' example, 12345 gives slot 1 = "5" and slot 5 = "1", with slots 6 and 7 empty. At most 7
-        ' characters fit.
+        ' characters fit; a longer amount leaves the boxes empty rather than print part of it.
         cnt = Len(Tanka.ToString)
+        If cnt > 7 Then cnt = 0
         For chk = 0 To cnt - 1
             Tankasuuzi(chk + 1) = Mid(Tanka, cnt - chk, 1)
         Next chk
