@@ -29,7 +29,7 @@ Partial Public Class Frm_modify_seikyu
         '------------------------------------------
         'UNIONですべてのデータを取得する　SELECT設定時、数値項目は必ず0でNULLを返すようにすること
         oExecSql = "SELECT 1 AS union_no, Buy.seikyu_cd, Customer.Customer_name, " + vbCrLf
-        oExecSql = oExecSql + "Customer.hasusyori_kbn," + vbCrLf
+        oExecSql = oExecSql + "Customer.hasusyori_kbn AS Customer_hasusyori_kbn," + vbCrLf
         oExecSql = oExecSql + " v_syohin_detail.den_toroku_dt , v_syohin_detail.Customer_id AS todoke_id, " + vbCrLf
         oExecSql = oExecSql + "v_syohin_detail.Customer_name AS todoke_name, v_syohin_detail.syohin_id1 AS syohin_cd, " + vbCrLf
         oExecSql = oExecSql + "v_syohin_detail.syohin_name1 AS syohin_name, ISNULL(SUM(v_syohin_detail.Syohin_su1)," + vbCrLf
@@ -247,9 +247,8 @@ Partial Public Class Frm_modify_seikyu
                                 is_taxkbn = "1"
                             End If
 
-                            ' The result has two hasusyori_kbn columns, Customer's and
-                            ' temp_seikyu's. A lookup by name returns the first, which is
-                            ' Customer.hasusyori_kbn.
+                            ' Customer's column is named Customer_hasusyori_kbn, so this is
+                            ' the invoice's own temp_seikyu.hasusyori_kbn.
                             If reader.Item("hasusyori_kbn").ToString <> Nothing Then
                                 is_hasusyori = BlankCheckValue(reader.Item("hasusyori_kbn"), TypeS.Str) '設定された端数処理区分をセット
                             Else

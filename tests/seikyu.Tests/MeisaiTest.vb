@@ -211,6 +211,25 @@ Public Class MeisaiTest
     End Sub
 
     <Fact>
+    Public Sub TheLineEditorTaxesByTheInvoiceRoundingNotTheCustomers()
+        ' The invoice keeps the company's rule (rounded off); the customer's own rule is cut off.
+        InvoiceTest.Company("891")
+        Db.Exec("UPDATE Customer SET hasusyori_kbn = '1' WHERE company_cd = '891'")
+        InvoiceTest.Order("891", 891001, 1001, 2, 1234, 0)
+        Dim messages = Dialogs.CollectMessages(answerYes:=True)
+        Dim tax = ""
+        IssueOne("891", Sub(meisai)
+                            InvoiceTest.OnShown("Frm_modify_seikyu", Sub(m)
+                                                                         tax = Find(Of Label)(m, "lbl_tax").Text
+                                                                         m.Close()
+                                                                     End Sub)
+                            Find(Of Button)(meisai, "cb_modify_seikyu").PerformClick()
+                        End Sub)
+        ' 2468 at 10 % is 246.8 in tax, rounded off to 247.
+        Assert.True(tax = "\247", tax & " | " & String.Join(" | ", messages))
+    End Sub
+
+    <Fact>
     Public Sub APostcardIsPrintedForTheInvoicedCustomer()
         InvoiceTest.Company("892")
         InvoiceTest.Order("892", 892001, 1001, 2, 100, 500)
