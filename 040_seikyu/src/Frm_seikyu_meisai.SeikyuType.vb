@@ -577,6 +577,11 @@ Partial Public Class Frm_seikyu_meisai
         If txt_nebiki.Text = "" Then
             txt_nebiki.Text = "0"
         End If
+        If Not IsNumeric(txt_nebiki.Text) Then
+            MessageBox.Show("値引額の入力に誤りがあります。" & vbNewLine & "確認して入力し直して下さい。")
+            Call txt_nebiki.Select()
+            Exit Sub
+        End If
 
         ' Only a changed amount is written to the temp table and redrawn.
         If idc_nebiki <> CDec(txt_nebiki.Text) Then
@@ -594,6 +599,11 @@ Partial Public Class Frm_seikyu_meisai
 
         If txt_tax_rates.Text = "" Then
             txt_tax_rates.Text = "0"
+        End If
+        If Not IsNumeric(txt_tax_rates.Text) Then
+            MessageBox.Show("消費税率の入力に誤りがあります。" & vbNewLine & "確認して入力し直して下さい。")
+            Call txt_tax_rates.Select()
+            Exit Sub
         End If
 
         ' The box holds whole percent, stored as a fraction, for example "10" becomes 0.1.

@@ -230,6 +230,39 @@ Public Class MeisaiTest
     End Sub
 
     <Fact>
+    Public Sub ADiscountThatIsNoNumberIsAskedForAgain()
+        InvoiceTest.Company("894")
+        InvoiceTest.Order("894", 894001, 1001, 1, 1000, 0)
+        Dim messages = Dialogs.CollectMessages()
+        Dim failure As Exception = Nothing
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(o, a) failure = a.Exception
+        Dim staged As Object = Nothing
+        AddHandler Application.ThreadException, onError
+        Try
+            IssueOne("894", Sub(meisai)
+                                Try
+                                    Dim box = Find(Of TextBox)(meisai, "txt_nebiki")
+                                    Dim other = Find(Of TextBox)(meisai, "txt_seikyu_dt")
+                                    box.Focus()
+                                    box.Text = "abc"
+                                    other.Focus()
+                                    box.Focus()
+                                    box.Text = "100"
+                                    other.Focus()
+                                    staged = Db.Scalar("SELECT nebiki_amount FROM temp_seikyu WHERE company_cd = '894'")
+                                Catch ex As Exception
+                                    failure = ex
+                                End Try
+                            End Sub)
+        Finally
+            RemoveHandler Application.ThreadException, onError
+        End Try
+        Assert.True(failure Is Nothing, If(failure Is Nothing, "", failure.ToString()))
+        Assert.Contains(messages, Function(m) m.StartsWith("値引額の入力に誤りがあります。"))
+        Assert.Equal(100D, CDec(staged))
+    End Sub
+
+    <Fact>
     Public Sub APostcardIsPrintedForTheInvoicedCustomer()
         InvoiceTest.Company("892")
         InvoiceTest.Order("892", 892001, 1001, 2, 100, 500)
