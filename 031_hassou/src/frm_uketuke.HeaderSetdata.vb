@@ -226,7 +226,8 @@ Partial Public Class frm_uketuke
 
     ''' <summary>
     ''' Removes this order's invoice and resets billing and payment state on screen and in buy_.
-    ''' Returns False when ParmExecute reports failure or the deletion raises an error.
+    ''' Returns False when the connection or ParmExecuteTranSaction fails or the deletion raises an
+    ''' error; the delete and the Buy update share one transaction, so then neither is kept.
     ''' </summary>
     Private Function ue_delete_seikyu() As Boolean
         ' Commit the edited row first so GetValue reads what the user just entered.
@@ -255,6 +256,8 @@ Partial Public Class frm_uketuke
             Dim SEIKYU_NO As Long
             Dim SEIKYU_REG_DTM As String
             Dim strSQL As String = ""
+            Dim con As New OleDb.OleDbConnection
+            Dim tx As OleDb.OleDbTransaction
             Try
                 ' The invoice number must be numeric text for CLng.
                 SEIKYU_NO = CLng(buy_.seikyu_no)
@@ -274,7 +277,13 @@ Partial Public Class frm_uketuke
                 ' OleDb binds "?" markers by position, not by name, so cols and data must stay in
                 ' the same order as the markers: company, invoice number, registration date.
                 strSQL = " Delete From t_seikyu Where company_cd = ? and seikyu_no = ? and seikyu_reg_dt = ?"
-                If ParmExecute(strSQL, cols, data, True) = False Then
+                If MSSSqlConnect(con, True) = False Then
+                    Return False
+                End If
+                con.Open()
+                tx = con.BeginTransaction
+                If ParmExecuteTranSaction(strSQL, cols, data, con, tx, True) = False Then
+                    tx.Rollback()
                     Return False
                 End If
 
@@ -287,9 +296,11 @@ Partial Public Class frm_uketuke
                 ' seikyu_taisyo_flg.
                 strSQL = "UPDATE Buy SET seikyu_taisyo_flg = ?, seikyu_no = null, seikyu_reg_dt = null, seikyu_print_flg = '0', seikyu_print_dt = null " & vbCrLf
                 strSQL = strSQL & "WHERE company_cd = ? AND seikyu_no = ? AND seikyu_reg_dt = ?"
-                If ParmExecute(strSQL, updCols, updData, True) = False Then
+                If ParmExecuteTranSaction(strSQL, updCols, updData, con, tx, True) = False Then
+                    tx.Rollback()
                     Return False
                 End If
+                tx.Commit()
 
                 ' Screen and buy_ are cleared only after both statements succeed.
                 Uc_header1.SetValue(0, "seikyu_no", "")
@@ -319,6 +330,8 @@ Partial Public Class frm_uketuke
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
                 Return False
+            Finally
+                con.Dispose()
             End Try
 
         End If
