@@ -257,7 +257,9 @@ Public Class uc_noubo_takuhai
         cmb_company2.Items.Clear()
         Dim sqlst As String = "Select * from m_company"
         Dim ds As New DataSet
-        MySqlSelect(inipath, sqlst, ds)
+        If Not MySqlSelect(inipath, sqlst, ds) Then
+            Exit Sub
+        End If
 
         Dim exitflg As Boolean = False
 
