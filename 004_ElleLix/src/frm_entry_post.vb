@@ -152,6 +152,7 @@ Public Class frm_entry_post
             imageurl = ""
         End If
 
+        cmb_tenki.Text = ff(0)
         txt_kiji.Text = ff(1)
         txt_naiyo.txt = ff(2)
         ' With no stored RTF, the plain text set above stays as the content.

@@ -288,6 +288,27 @@ Partial Public Class WebOrderTest
     End Sub
 
     <Fact>
+    Public Sub AStoredPostKeepsItsWeatherWhenItIsSavedAgain()
+        Plugin.cmnModule.SetIniFile(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "portal.ini"), "portal", "webtakuhai", "1")
+        ElleLix.Cls_SetGsIni.SetGsini()
+        Dim title = "天気" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim id As Long?
+        Dialogs.CollectMessages()
+        Using frm As New ElleLix.frm_entry_post
+            frm.Show()
+            Find(Of ComboBox)(frm, "cmb_tenki").Text = "曇り"
+            Find(Of TextBox)(frm, "txt_kiji").Text = title
+            Find(Of Button)(frm, "cb_save").PerformClick()
+            id = frm.il_id
+        End Using
+        Using frm As New ElleLix.frm_entry_post With {.il_id = id}
+            frm.Show()
+            Find(Of Button)(frm, "cb_save").PerformClick()
+        End Using
+        Assert.Equal("曇り", Db.Scalar("SELECT Tenki FROM Nisshi WHERE Kiji = @p0", title))
+    End Sub
+
+    <Fact>
     Public Sub AShippingTableAProductUsesIsNotDeletedFromTheShop()
         Db.Exec("IF NOT EXISTS (SELECT * FROM web_soryo_h WHERE web_soryo_id = '051') INSERT INTO web_soryo_h (web_soryo_id, web_soryo_name, web_key, public_flg) VALUES ('051', N'北海道別', '8', '1')")
         Db.Exec("INSERT INTO m_syohin (syohin_cd, company_cd, syohin_name, web_soryo_id) VALUES (@p0, '001', N'メロン', '051')", New Random().Next(100000, 999999).ToString)
