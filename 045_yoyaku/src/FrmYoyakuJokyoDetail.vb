@@ -22,7 +22,8 @@ Public Class FrmYoyakuJokyoDetail
     Dim ds As DataSet
 
     ''' <summary>
-    ''' Set by grid edits and checked when the form closes.
+    ''' Set by grid edits and checked when the form closes and before the reservation and receipt
+    ''' dialogs, whose reload discards unsaved edits.
     ''' </summary>
     Dim mod_flg As Boolean = False
     ''' <summary>
@@ -281,6 +282,11 @@ Public Class FrmYoyakuJokyoDetail
                 ' sort_no, 11 = reserve_no. ue_update and the buttons read them by index.
                 Dim ln_denno As Long = Convert.ToInt64(fps_list.Cells(e.Row, 11).Value)
                 Dim ldt_uketuke As Date = Convert.ToDateTime(fps_list.Cells(e.Row, 9).Value)
+                If mod_flg = True Then
+                    If MessageBox.Show("表示されているデータには変更が加えられています。保存しますか？", "保存の確認", MessageBoxButtons.YesNo, MessageBoxIcon.None, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
+                        If ue_update() = False Then Exit Sub
+                    End If
+                End If
                 Dim frm_yoyaku As New FrmReservation
                 frm_yoyaku.ll_denno = ln_denno
                 frm_yoyaku.ldt_uketuke = ldt_uketuke
@@ -305,6 +311,11 @@ Public Class FrmYoyakuJokyoDetail
                 Dim ll_denno As Long = Convert.ToInt64(fps_list.Cells(e.Row, 8).Value)
                 Dim ldt_uketuke As Date = Convert.ToDateTime(fps_list.Cells(e.Row, 9).Value)
                 Dim ll_row As Long = Convert.ToInt64(fps_list.Cells(e.Row, 10).Value)
+                If mod_flg = True Then
+                    If MessageBox.Show("表示されているデータには変更が加えられています。保存しますか？", "保存の確認", MessageBoxButtons.YesNo, MessageBoxIcon.None, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
+                        If ue_update() = False Then Exit Sub
+                    End If
+                End If
                 Dim frm_uketuke As New hassou.frm_uketuke(GlovalValiable.ClsGloval)
                 frm_uketuke.ue_query(ll_denno, ldt_uketuke, GlovalValiable.ClsGloval.gs_company, ll_row)
                 frm_uketuke.ShowDialog()

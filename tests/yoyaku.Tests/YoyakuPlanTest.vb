@@ -273,4 +273,39 @@ Public Class YoyakuPlanTest
         Assert.Equal(Date.Today, CDate(Db.Scalar("SELECT yotei_dt FROM Buy_detail WHERE company_cd = 'Y67'")).Date)
     End Sub
 
+    <Fact>
+    Public Sub AllOffInTheDetailIsSavedBeforeItsReservationOpensWhenAnsweredYes()
+        Company("Y69")
+        Dim messages = Dialogs.CollectMessages(answerYes:=True)
+        Using reservation = OpenReservation("Y69", Date.Today.AddDays(1), Date.Today.AddDays(28))
+            Press(reservation, "b_create_yotei_p")
+        End Using
+        Assert.NotEqual(0, CInt(Db.Scalar("SELECT COUNT(*) FROM Buy_detail WHERE company_cd = 'Y69' AND yotei_dt IS NOT NULL")))
+        ' The reservation the detail opens is closed as soon as it shows.
+        Dim closer As New Timer With {.Interval = 100}
+        AddHandler closer.Tick, Sub()
+                                    Dim shown = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "FrmReservation" AndAlso f.Visible)
+                                    If shown Is Nothing Then Return
+                                    closer.Stop()
+                                    shown.Close()
+                                End Sub
+        closer.Start()
+        Using form As New yoyaku.FrmSyukkaYotei
+            form.SetValue(New cls.Cls_GlovalValiable With {.gs_company = "Y69", .gdt_season = Date.Today.AddDays(-30)})
+            form.Show()
+            Application.DoEvents()
+            Dialogs.OnNextDialog(Sub(detail)
+                                     Press(detail, "cb_off")
+                                     ' The first line's reservation button, pressed as a user does: the cell made active, then Space.
+                                     Dim grid = Find(Of FarPoint.Win.Spread.FpSpread)(detail, "fp_list")
+                                     grid.ActiveSheet.SetActiveCell(0, 0)
+                                     GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Space)})
+                                     detail.Close()
+                                 End Sub)
+            DoubleClickCell(Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list"), 1, 3)
+        End Using
+
+        Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM Buy_detail WHERE company_cd = 'Y69' AND yotei_dt IS NOT NULL")))
+    End Sub
+
 End Class
