@@ -449,10 +449,10 @@ Public Class Frm_urenraku
                     sql = "0"
                 End If
 
-                ' Flags and comments are written only in the unsent view. Unchecked rows get
-                ' urenraku_flg '0'. In the sent view, checked rows are resent without touching
+                ' Flags and comments are written in every view but the sent one. Unchecked rows
+                ' get urenraku_flg '0'. In the sent view, checked rows are resent without touching
                 ' Buy.
-                If rb_misousin.Checked = True Then
+                If rb_sousin.Checked = False Then
 
                     sql = "UPDATE Buy SET urenraku_flg = '" & sql & "'"
                     '(データ)

@@ -227,6 +227,33 @@ Public Class YoyakuRenrakuTest
     End Sub
 
     <Fact>
+    Public Sub AWebOrderSentFromTheAllViewIsMarkedSent()
+        Company("Y60")
+        Dim id = Template("6", "受付Y60", "ご注文を受け付けました", "web注文番号【web注文番号】")
+        Dim today = Date.Today
+        Db.Exec("DELETE FROM t_weborder_h WHERE orderno = 6001")
+        Db.Exec("INSERT INTO Buy (Denno, den_toroku_dt, company_cd, Customer_id, Customer_name, Customer_add1, urenraku_flg, uconnect_type, uhina_id) VALUES (61, @p0, 'Y60', 1, N'山田花子', N'東京都', '0', '1', @p1)", today, id)
+        Db.Exec("INSERT INTO t_weborder_h (orderdate, orderno, company_cd, Denno, den_toroku_dt, irai_id, todoke_id, irainame, iraiemail, todokename, torikomi_flg) " &
+                "VALUES (@p0, 6001, 'Y60', 61, @p0, 1, 1, N'山田花子', 'hanako@example.jp', N'山田花子', '1')", today)
+        Dim messages = Dialogs.CollectMessages()
+
+        Dim received = Mails(Sub()
+                                 Using form As New yoyaku.Frm_urenraku
+                                     form.SetValue(New cls.Cls_GlovalValiable With {.gs_company = "Y60", .gdt_season = today.AddDays(-10)})
+                                     form.Show()
+                                     Application.DoEvents()
+                                     Find(Of RadioButton)(form, "rb_all").Checked = True
+                                     Press(form, "cb_search")
+                                     Find(Of FarPoint.Win.Spread.FpSpread)(form, "fp_list").ActiveSheet.Cells(0, 0).Value = True
+                                     Press(form, "cb_exec")
+                                 End Using
+                             End Sub)
+
+        Assert.Single(received)
+        Assert.Equal("1", Db.Scalar("SELECT urenraku_flg FROM Buy WHERE company_cd = 'Y60'").ToString)
+    End Sub
+
+    <Fact>
     Public Sub TheTestMailFillsATokenWhoseNameStartsWithAnotherTokensName()
         Dim messages = Dialogs.CollectMessages()
         Dim received = Mails(Sub()
