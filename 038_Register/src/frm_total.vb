@@ -101,11 +101,14 @@ Public Class Frm_total
     ''' <summary>
     ''' Saves the sale. It writes one t_uriage_h header row and one t_uriage_d row per item,
     ''' numbered from 1, then steps the m_ctrl_denno_regi counter for this terminal and today's
-    ''' date. It must run after reg.JIKOKU and reg.AZUKARI are set.
+    ''' date. It must run after reg.JIKOKU and reg.AZUKARI are set. The statements share one
+    ''' transaction: False, with nothing stored, when the connection or any of them fails.
     ''' </summary>
-    Private Sub msubInsertDB()
+    Private Function msubInsertDB() As Boolean
         Dim i As Integer, dblAll As Integer
         Dim strSQL As String
+        Dim cn As New OleDb.OleDbConnection
+        Dim tx As OleDb.OleDbTransaction
 
         strSQL = "Insert Into t_uriage_h"
 
@@ -124,7 +127,21 @@ Public Class Frm_total
              & reg.AZUKARI.ToString & "," _
              & dblAll.ToString & " )"
 
-        If cmn.modMSSSql.MySqlInsert(strSQL, True) = False Then
+        If cmn.modMSSSql.MSSSqlConnect(cn, True) = False Then
+            Return False
+        End If
+        Try
+            cn.Open()
+            tx = cn.BeginTransaction
+        Catch ex As Exception
+            cn.Close()
+            MessageBox.Show("接続に失敗しました。")
+            Return False
+        End Try
+        If cmn.modMSSSql.MySqlInsertTransaction(strSQL, cn, tx, True) = False Then
+            tx.Rollback()
+            cn.Close()
+            Return False
         End If
 
         strSQL = ""
@@ -140,7 +157,10 @@ Public Class Frm_total
                  & reg.REG_DETAIL(i).KINGAKU.ToString _
                  & ")"
 
-            If cmn.modMSSSql.MySqlInsert(strSQL, True) Then
+            If cmn.modMSSSql.MySqlInsertTransaction(strSQL, cn, tx, True) = False Then
+                tx.Rollback()
+                cn.Close()
+                Return False
             End If
         Next
 
@@ -149,10 +169,15 @@ Public Class Frm_total
         strSQL = strSQL _
         & " Update m_ctrl_denno_regi Set denno = denno + 1 Where uriage_dt = '" & Now.ToString("yyyy/MM/dd") _
         & "' And terminal_no =  " & Global_val.gintRegNo.ToString
-        If cmn.modMSSSql.MySqlInsert(strSQL, True) Then
+        If cmn.modMSSSql.MySqlInsertTransaction(strSQL, cn, tx, True) = False Then
+            tx.Rollback()
+            cn.Close()
+            Return False
         End If
-
-    End Sub
+        tx.Commit()
+        cn.Close()
+        Return True
+    End Function
 
     Private Sub msubPrintLine(ByVal pLineTable As Reg_detail, ByRef psngPosY As Decimal, ByVal p As cmn.c_listdraw, ByVal no As Integer)
         Dim strSu As String
@@ -722,7 +747,9 @@ Public Class Frm_total
 
                 '★レシート印刷処理
 
-                msubInsertDB()
+                If msubInsertDB() = False Then
+                    Exit Sub
+                End If
                 mblnTotalSumi = True
                 cmdEnd.Enabled = False
 
