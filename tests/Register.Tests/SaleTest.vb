@@ -224,6 +224,33 @@ Public Class SaleTest
     End Sub
 
     <Fact>
+    Public Sub ASaleThatCannotBeStoredStaysOpenAndStoresNoneOfIt()
+        Dim messages = Dialogs.CollectMessages()
+        Dim form = OpenRegister(10000)
+        ' A second window of this register stored receipt 110001 meanwhile: the number this one shows is taken.
+        Dim today = Date.Today.ToString("yyyy/MM/dd")
+        Db.Exec("INSERT INTO t_uriage_h (uriage_dt, terminal_no, denno, total_amount) VALUES (@p0, 1, 10001, 500)", today)
+        Db.Exec("INSERT INTO t_uriage_d (uriage_dt, terminal_no, denno, row_no, syohin_cd, intax_amount) VALUES (@p0, 1, 10001, 1, '1000000001', 500)", today)
+        Db.Exec("UPDATE m_ctrl_denno_regi SET denno = 1")
+        Dim scan = Find(Of TextBox)(form, "txtBarCode")
+        Enter(scan, "100000000100500")
+        Enter(scan, "20000002++00120")
+        Dim canLeave As Boolean
+        OnDialog("Frm_total", Sub(f)
+                                  Enter(Find(Of TextBox)(f, "txtGenkin"), "1000")
+                                  canLeave = Find(Of Button)(f, "cmdEnd").Enabled
+                                  f.Close()
+                              End Sub)
+        Enter(scan, "")
+        CloseRegister(form, 10000)
+
+        Assert.NotEmpty(messages)
+        Assert.True(canLeave)
+        Assert.Equal(1, CInt(Db.Scalar("SELECT COUNT(*) FROM t_uriage_d")))
+        Assert.Equal(1, CInt(Db.Scalar("SELECT denno FROM m_ctrl_denno_regi")))
+    End Sub
+
+    <Fact>
     Public Sub F12AfterTheSaleIsSavedLeavesTheScreenToCompleteIt()
         Dim form = OpenRegister(10000)
         Dim scan = Find(Of TextBox)(form, "txtBarCode")
