@@ -27,11 +27,17 @@ cd "$RUN"
 # One process per test assembly: Mono's WinForms does not survive a second AppDomain in one process.
 status=0 crashed=0
 # Unloading the tests' AppDomain aborts Mono's timer thread, which now and then dies of it mid-sort and takes the runner
-# with it before the results are written: a runner that crashed (not one that timed out) runs its assembly once more.
+# with it before the results are written, or leaves it hanging: a runner still there a minute after its assembly
+# finished is stopped, and one that crashed (not one that timed out) runs its assembly once more.
 for tests in ${ONLY:-*}.Tests.dll; do
   for try in 1 2; do
-    timeout 900 xvfb-run -a mono "$RUNNER" "$tests" -noshadow -parallel none -xml "${tests%.dll}.xml" 2>&1 | grep -v "X locale modifiers"
-    rc=${PIPESTATUS[0]}
+    timeout 900 xvfb-run -a mono "$RUNNER" "$tests" -noshadow -parallel none -xml "${tests%.dll}.xml" > "${tests%.dll}.log" 2>&1 &
+    pid=$! after=0
+    while kill -0 $pid 2>/dev/null; do
+      sleep 1; grep -q "^  Finished: " "${tests%.dll}.log" && after=$((after + 1)); [ "$after" = 60 ] && kill $pid
+    done
+    wait $pid; rc=$?
+    grep -v "X locale modifiers" "${tests%.dll}.log"
     [ -f "${tests%.dll}.xml" ] || [ "$rc" = 124 ] || [ "$try" = 2 ] || { echo "$tests: the runner crashed, once more"; continue; }
     break
   done
